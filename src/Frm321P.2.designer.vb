@@ -1,0 +1,50 @@
+Partial Class Frm321P
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GridMonitor As System.Windows.Forms.DataGrid
+    Friend WithEvents btnSelectAllMonitor As System.Windows.Forms.Button
+    Friend WithEvents BtnRunMonitor As System.Windows.Forms.Button
+    Friend WithEvents btnToExcelMonitor As System.Windows.Forms.Button
+    Friend WithEvents btnDelAllMonitor As System.Windows.Forms.Button
+    Friend WithEvents btnPerenosMonitor As System.Windows.Forms.Button
+    Friend WithEvents btnTunerMonitor As System.Windows.Forms.Button
+    Friend WithEvents LbNamerMonitor As System.Windows.Forms.Label
+    Friend WithEvents lbNamerNotSend As System.Windows.Forms.Label
+    Friend WithEvents lbNamerSend As System.Windows.Forms.Label
+    Friend WithEvents CntMnuMonitor As System.Windows.Forms.ContextMenu
+    Friend WithEvents MenuItem1 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem2 As System.Windows.Forms.MenuItem
+    Friend WithEvents MnuTunGrid As System.Windows.Forms.MenuItem
+    Friend WithEvents MnuTunGrid_User As System.Windows.Forms.MenuItem
+    Friend WithEvents MnuTunGrid_Default As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem7 As System.Windows.Forms.MenuItem
+    Friend WithEvents MnuTunGrid_Mod As System.Windows.Forms.MenuItem
+    Friend WithEvents MnuDelAll As System.Windows.Forms.MenuItem
+    Friend WithEvents MnuDel As System.Windows.Forms.MenuItem
+    Friend WithEvents GridSend As System.Windows.Forms.DataGrid
+    Friend WithEvents GridNotSend As System.Windows.Forms.DataGrid
+    Friend WithEvents CntMnuNotSend As System.Windows.Forms.ContextMenu
+    Friend WithEvents MenuItem5 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem13 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem14 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem17 As System.Windows.Forms.MenuItem
+    Friend WithEvents MnuTunGridNotSend_User As System.Windows.Forms.MenuItem
+    Friend WithEvents MnuTunGridNotSend_Default As System.Windows.Forms.MenuItem
+    Friend WithEvents MnuTunGridNotSend_Mod As System.Windows.Forms.MenuItem
+    Friend WithEvents MnuAddNotSend As System.Windows.Forms.MenuItem
+    Friend WithEvents MnuEditNotSend As System.Windows.Forms.MenuItem
+    Friend WithEvents MnuDelNotSend As System.Windows.Forms.MenuItem
+    Friend WithEvents CntMnuSend As System.Windows.Forms.ContextMenu
+    Friend WithEvents MnuEditSend As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem16 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem24 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem25 As System.Windows.Forms.MenuItem
+    Friend WithEvents MnuTunGridSend_User As System.Windows.Forms.MenuItem
+    Friend WithEvents MnuTunGridSend_Default As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem28 As System.Windows.Forms.MenuItem
+    Friend WithEvents MnuTunGridSend_Mod As System.Windows.Forms.MenuItem
+    Friend WithEvents btnRefresh As System.Windows.Forms.Button
+    Friend WithEvents MnuColorMonitor As System.Windows.Forms.MenuItem
+    Friend WithEvents MnuShowLegMonitor As System.Windows.Forms.MenuItem
+    Friend WithEvents MnuColorOffMonitor As System.Windows.Forms.MenuItem
+End Class

@@ -1,0 +1,53 @@
+Partial Class Frm321P_ADD
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tbBankRegNumber As System.Windows.Forms.TextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents cmbResident As System.Windows.Forms.ComboBox
+    Friend WithEvents btnFindResident As System.Windows.Forms.Button
+    Friend WithEvents tbNameVal As System.Windows.Forms.TextBox
+    Friend WithEvents grbVioletion As System.Windows.Forms.GroupBox
+    Friend WithEvents grbResident As System.Windows.Forms.GroupBox
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents GridDoc As System.Windows.Forms.DataGrid
+    Friend WithEvents cmbDocument As System.Windows.Forms.ComboBox
+    Friend WithEvents gbDocForReference As System.Windows.Forms.GroupBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents TabNotVisible As System.Windows.Forms.TabPage
+    Friend WithEvents tabOPER_OSN As System.Windows.Forms.TabPage
+    Friend WithEvents TabOPER_DOP As System.Windows.Forms.TabPage
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents tbDATE_DEF_OPER As System.Windows.Forms.TextBox
+    Friend WithEvents cmbVO As System.Windows.Forms.ComboBox
+    Friend WithEvents chklbPRIZ6001 As System.Windows.Forms.CheckedListBox
+    Friend WithEvents cmbTERROR As System.Windows.Forms.ComboBox
+    Friend WithEvents tbDOP_V As System.Windows.Forms.TextBox
+    Friend WithEvents tbSUM_RUB As System.Windows.Forms.TextBox
+    Friend WithEvents cmbKVALW As System.Windows.Forms.ComboBox
+    Friend WithEvents tbSUM As System.Windows.Forms.TextBox
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents tbACC_COR_B0 As System.Windows.Forms.TextBox
+    Friend WithEvents cmbVP_0 As System.Windows.Forms.ComboBox
+    Friend WithEvents tbNUM_PAY_D As System.Windows.Forms.TextBox
+    Friend WithEvents tbDATE_PAY_DAY As System.Windows.Forms.TextBox
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents tbDESCR As System.Windows.Forms.TextBox
+    Friend WithEvents tbPRIM As System.Windows.Forms.TextBox
+    Friend WithEvents tab321P As System.Windows.Forms.TabControl
+    Friend WithEvents tb321P As System.Windows.Forms.GroupBox
+    Friend WithEvents ToolTipVIDOP As System.Windows.Forms.ToolTip
+End Class

@@ -1,0 +1,4 @@
+Partial Class Frm665_2018
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,54 @@
+Partial Class FrmCloseAllPS
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GbResidents As System.Windows.Forms.GroupBox
+    Friend WithEvents cmbResidents As System.Windows.Forms.ComboBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents btnFindResident As System.Windows.Forms.Button
+    Friend WithEvents Label48 As System.Windows.Forms.Label
+    Friend WithEvents cmbO_CLOSE As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents tbPathToFile As System.Windows.Forms.TextBox
+    Friend WithEvents BtnFolderBrowser As System.Windows.Forms.Button
+    Friend WithEvents ChkPrintToFile As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkPrintToPrinter As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents ChkPrintVBK As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkPrintPS As System.Windows.Forms.CheckBox
+    Friend WithEvents btnPrint As System.Windows.Forms.Button
+    Friend WithEvents BtnExit As System.Windows.Forms.Button
+    Friend WithEvents FolderBrowserDialog1 As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents tbPathToXML As System.Windows.Forms.TextBox
+    Friend WithEvents BtnFolderBrowserXML As System.Windows.Forms.Button
+    Friend WithEvents chkXML_VBK As System.Windows.Forms.CheckBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents tbD_CLOSE As System.Windows.Forms.TextBox
+    Friend WithEvents TTO_CLOSE As System.Windows.Forms.ToolTip
+    Friend WithEvents pbClosePS As Windows.Forms.ProgressBar
+    Friend WithEvents grbPS_OPEN As Windows.Forms.GroupBox
+    Friend WithEvents gridPS As BCCAS.Data.GridView
+    Friend WithEvents gbDOC_PRED As Windows.Forms.GroupBox
+    Friend WithEvents tbDATE_DOC_PRED As Windows.Forms.TextBox
+    Friend WithEvents cmbTYPE_DOC_PRED As Windows.Forms.ComboBox
+    Friend WithEvents lbFormat As Windows.Forms.Label
+    Friend WithEvents chkCreateDirectory As Windows.Forms.CheckBox
+    Friend WithEvents btnProtokol As Windows.Forms.Button
+    Friend WithEvents lbCopies As Windows.Forms.Label
+    Friend WithEvents nudCopies As Windows.Forms.NumericUpDown
+    Friend WithEvents TabPS_Close As Windows.Forms.TabControl
+    Friend WithEvents TabClose As Windows.Forms.TabPage
+    Friend WithEvents TabVBKInfo As Windows.Forms.TabPage
+    Friend WithEvents TabPrint As Windows.Forms.TabPage
+    Friend WithEvents gbUpolnomR2 As Windows.Forms.GroupBox
+    Friend WithEvents cmbFIOUpolnomR2 As Windows.Forms.ComboBox
+    Friend WithEvents tbDatePodpisiR2 As Windows.Forms.TextBox
+    Friend WithEvents tbDOLUpolnomR2 As Windows.Forms.TextBox
+    Friend WithEvents Label34 As Windows.Forms.Label
+    Friend WithEvents Label32 As Windows.Forms.Label
+    Friend WithEvents Label31 As Windows.Forms.Label
+    Friend WithEvents gbUpolnomR1 As Windows.Forms.GroupBox
+    Friend WithEvents cmbFIOUpolnomR1 As Windows.Forms.ComboBox
+End Class

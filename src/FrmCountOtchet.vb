@@ -1,0 +1,19 @@
+Public Class FrmCountOtchet
+    Private Sub BtnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnExit.Click
+        Me.Close()
+    End Sub
+    Private Sub BtnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSave.Click
+        ' AndAlso keeps this order, so Convert.ToInt16 runs only after the text has proved
+        ' non-empty and numeric.
+        If Len(tbCount.Text.Trim()) > 0 AndAlso IsNumeric(tbCount.Text.Trim()) AndAlso Convert.ToInt16(tbCount.Text.Trim()) <= 12 Then 'Если не пустое
+            gN_Otchet = Convert.ToInt16(tbCount.Text.Trim())
+            Me.Close()
+        Else
+            MsgBox("Некорректное значение для числа отчетных периодов", MsgBoxStyle.Exclamation, "Число отчетных периодов")
+        End If
+    End Sub
+    Private Sub FrmCountOtchet_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Shows the value gN_Otchet currently holds.
+        tbCount.Text = Convert.ToString(gN_Otchet)
+    End Sub
+End Class

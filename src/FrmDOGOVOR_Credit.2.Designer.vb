@@ -1,0 +1,53 @@
+Partial Class FrmDOGOVOR_Credit
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents gbPRIM As System.Windows.Forms.GroupBox
+    Friend WithEvents Label49 As System.Windows.Forms.Label
+    Friend WithEvents Label50 As System.Windows.Forms.Label
+    Friend WithEvents LbForFocus As System.Windows.Forms.Label
+    Friend WithEvents cmbVID_USLUG As System.Windows.Forms.ComboBox
+    Friend WithEvents Label52 As System.Windows.Forms.Label
+    Friend WithEvents TTKodUsl As System.Windows.Forms.ToolTip
+    Friend WithEvents btnSave As System.Windows.Forms.Button
+    Friend WithEvents btnAddInPartner As System.Windows.Forms.Button
+    Friend WithEvents btnExit As System.Windows.Forms.Button
+    Friend WithEvents TabPageNull As System.Windows.Forms.TabPage
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents tbN_DOPSOGL As System.Windows.Forms.TextBox
+    Friend WithEvents tbN_KONTR As System.Windows.Forms.TextBox
+    Friend WithEvents tbD_DOPSOGL As System.Windows.Forms.TextBox
+    Friend WithEvents tbD_KONTR As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents tbD_BEGIN As System.Windows.Forms.TextBox
+    Friend WithEvents gbOtherPartners As System.Windows.Forms.GroupBox
+    Friend WithEvents tbPRIM_FIO_OTV As System.Windows.Forms.TextBox
+    Friend WithEvents tbPRIM_PREDMET As System.Windows.Forms.TextBox
+    Friend WithEvents tbPRIM As System.Windows.Forms.TextBox
+    Friend WithEvents TabITOGO As System.Windows.Forms.TabPage
+    Friend WithEvents TabPS As System.Windows.Forms.TabPage
+    Friend WithEvents gridPS_DOG_NPP As System.Windows.Forms.DataGrid
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents gridPS_DOG_ID As System.Windows.Forms.DataGrid
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents tbN_PS As System.Windows.Forms.TextBox
+    Friend WithEvents chkF2_R3_G9 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents tbF2_R3_G8 As System.Windows.Forms.TextBox
+    Friend WithEvents Label43 As System.Windows.Forms.Label
+    Friend WithEvents cmbF2_R3_G10 As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents tbNameInPart1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents tbCountryKod As System.Windows.Forms.TextBox
+    Friend WithEvents tbCountryName As System.Windows.Forms.TextBox
+    Friend WithEvents tbINN As System.Windows.Forms.TextBox
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents btnFindInPart1 As System.Windows.Forms.Button
+    Friend WithEvents tbTypeInPart1 As System.Windows.Forms.TextBox
+    Friend WithEvents tbBankKodCountry As System.Windows.Forms.TextBox
+    Friend WithEvents BankCountry As System.Windows.Forms.TextBox
+    Friend WithEvents btnFindInPartBank As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,63 @@
+Partial Class FrmDOGOVOR_Credit
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label56 As System.Windows.Forms.Label
+    Friend WithEvents cmbIN_PART_BANKS As System.Windows.Forms.ComboBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents chkCHECK_321P As System.Windows.Forms.CheckBox
+    Friend WithEvents btnAddIN_PART_BANK As System.Windows.Forms.Button
+    Friend WithEvents TabOPLATA As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox9 As System.Windows.Forms.GroupBox
+    Friend WithEvents RadiobtnOPLATA_for_DOG_ID As System.Windows.Forms.RadioButton
+    Friend WithEvents RadiobtnOPLATA_for_DOG_NPP As System.Windows.Forms.RadioButton
+    Friend WithEvents GroupBox10 As System.Windows.Forms.GroupBox
+    Friend WithEvents RadiobtnOplataNotPS As System.Windows.Forms.RadioButton
+    Friend WithEvents RadiobtnOplataPS As System.Windows.Forms.RadioButton
+    Friend WithEvents RadiobtnOplataAll As System.Windows.Forms.RadioButton
+    Friend WithEvents gbOPLATA As System.Windows.Forms.GroupBox
+    Friend WithEvents LbCountOPLATA As System.Windows.Forms.Label
+    Friend WithEvents gridOPLATA As System.Windows.Forms.DataGrid
+    Friend WithEvents CntMnuOplata As System.Windows.Forms.ContextMenu
+    Friend WithEvents MnuAddOplata As System.Windows.Forms.MenuItem
+    Friend WithEvents MnuEditOplata As System.Windows.Forms.MenuItem
+    Friend WithEvents MnuDelOplata As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem15 As System.Windows.Forms.MenuItem
+    Friend WithEvents MnuP As System.Windows.Forms.MenuItem
+    Friend WithEvents MnuP_SPR_VAL_OPR As System.Windows.Forms.MenuItem
+    Friend WithEvents MnuP_New_SPR_VAL_OPR As System.Windows.Forms.MenuItem
+    Friend WithEvents MnuP_EXIST_SPR_VAL_OPR As System.Windows.Forms.MenuItem
+    Friend WithEvents MnuP_SPR_RUB As System.Windows.Forms.MenuItem
+    Friend WithEvents MnuP_NEW_SPR_RUB As System.Windows.Forms.MenuItem
+    Friend WithEvents MnuP_EXIST_SPR_RUB As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem16 As System.Windows.Forms.MenuItem
+    Friend WithEvents MnuR As System.Windows.Forms.MenuItem
+    Friend WithEvents MnuROplata_SPR_CONFIRM As System.Windows.Forms.MenuItem
+    Friend WithEvents MnuROplata_Oplata As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem17 As System.Windows.Forms.MenuItem
+    Friend WithEvents MnuFiltr As System.Windows.Forms.MenuItem
+    Friend WithEvents MnuFiltr_All As System.Windows.Forms.MenuItem
+    Friend WithEvents MnuFiltr_CurPS As System.Windows.Forms.MenuItem
+    Friend WithEvents MnuFiltr_PoPS As System.Windows.Forms.MenuItem
+    Friend WithEvents MnuFiltr_BezPS As System.Windows.Forms.MenuItem
+    Friend WithEvents MnuFiltr_RaspredPD As System.Windows.Forms.MenuItem
+    Friend WithEvents MnuFiltr_RaspredVozv As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem18 As System.Windows.Forms.MenuItem
+    Friend WithEvents MnuFiltr_Enh As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem19 As System.Windows.Forms.MenuItem
+    Friend WithEvents MnuFindLOplata As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem21 As System.Windows.Forms.MenuItem
+    Friend WithEvents MnuColorOplata As System.Windows.Forms.MenuItem
+    Friend WithEvents MnuShowLegOplata As System.Windows.Forms.MenuItem
+    Friend WithEvents MnuColorOffOplata As System.Windows.Forms.MenuItem
+    Friend WithEvents MnuTunGridOplata As System.Windows.Forms.MenuItem
+    Friend WithEvents MnuTunGrid_UserOplata As System.Windows.Forms.MenuItem
+    Friend WithEvents MnuTunGrid_DefaultOplata As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem28 As System.Windows.Forms.MenuItem
+    Friend WithEvents MnuTunGrid_ModOplata As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem30 As System.Windows.Forms.MenuItem
+    Friend WithEvents MnuItogi As System.Windows.Forms.MenuItem
+    Friend WithEvents btnSelectVID_USLUG As System.Windows.Forms.Button
+    Friend WithEvents gbLoad As System.Windows.Forms.GroupBox
+
+End Class

@@ -1,0 +1,54 @@
+Partial Class FrmDT_LOAD_REPORT
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents gbRes As GroupBox
+    Friend WithEvents btnFindResident As Button
+    Friend WithEvents cmbResidents As ComboBox
+    Friend WithEvents gbPS As GroupBox
+    Friend WithEvents cmbPS As ComboBox
+    Friend WithEvents btnFindPS As Button
+    Friend WithEvents GroupBox4 As GroupBox
+    Friend WithEvents tbD_DT_END As TextBox
+    Friend WithEvents tbD_LOAD_END As TextBox
+    Friend WithEvents tbD_DT_BEG As TextBox
+    Friend WithEvents tbD_LOAD_BEG As TextBox
+    Friend WithEvents Label4 As Label
+    Friend WithEvents Label3 As Label
+    Friend WithEvents Label5 As Label
+    Friend WithEvents Label2 As Label
+    Friend WithEvents Label6 As Label
+    Friend WithEvents Label1 As Label
+    Friend WithEvents Label7 As Label
+    Friend WithEvents btnClear As Button
+    Friend WithEvents btnPrint As Button
+    Friend WithEvents gridDT As BCCAS.Data.GridView
+    Friend WithEvents cmbVBK_RESULT As ComboBox
+    Friend WithEvents btnExcel As Button
+    Friend WithEvents gbNotVBK As GroupBox
+    Friend WithEvents chkNotVBK13 As CheckBox
+    Friend WithEvents chkNotVBK12 As CheckBox
+    Friend WithEvents chkNotVBK10 As CheckBox
+    Friend WithEvents chkNotVBK11 As CheckBox
+    Friend WithEvents btnClose As Button
+    Friend WithEvents btnShowPD As Button
+    Friend WithEvents btnShowGTD As Button
+    Friend WithEvents chkNotVBK14 As CheckBox
+    Friend WithEvents btnMonth_D_DT_END As Button
+    Friend WithEvents btnMonth_D_LOAD_END As Button
+    Friend WithEvents btnMonth_D_DT_BEG As Button
+    Friend WithEvents btnMonth_D_LOAD_BEG As Button
+    Friend WithEvents chkPR1_DU As CheckBox
+    Friend WithEvents GTD_ID As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents VBK_STATUS As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents D_LOAD As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents ND As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents NAMER As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents N_PS As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents PR_N_RAZDEL_VBK As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents G011 As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents PR_DU As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents PR1_DU As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents G0121 As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents G07 As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents G090 As BCCAS.Data.GridViewTextBoxColumn
+End Class

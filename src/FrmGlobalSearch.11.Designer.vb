@@ -1,0 +1,50 @@
+Partial Class FrmGlobalSearch
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tbDOG_D_LOAD_END As System.Windows.Forms.TextBox
+    Friend WithEvents btnSelDOG_D_LOAD As System.Windows.Forms.Button
+    Friend WithEvents tbDOG_D_LOAD As System.Windows.Forms.TextBox
+    Friend WithEvents lbDOG_D_LOAD As System.Windows.Forms.Label
+    Friend WithEvents linkRangePS_D_LOAD As System.Windows.Forms.LinkLabel
+    Friend WithEvents lbSeparatorPS_D_LOAD As System.Windows.Forms.Label
+    Friend WithEvents btnSelPS_D_LOAD_END As System.Windows.Forms.Button
+    Friend WithEvents tbPS_D_LOAD_END As System.Windows.Forms.TextBox
+    Friend WithEvents btnSelPS_D_LOAD As System.Windows.Forms.Button
+    Friend WithEvents tbPS_D_LOAD As System.Windows.Forms.TextBox
+    Friend WithEvents lbPS_D_LOAD As System.Windows.Forms.Label
+    Friend WithEvents linkRangePD_D_LOAD As System.Windows.Forms.LinkLabel
+    Friend WithEvents lbSeparatorPD_D_LOAD As System.Windows.Forms.Label
+    Friend WithEvents btnSelPD_D_LOAD_END As System.Windows.Forms.Button
+    Friend WithEvents tbPD_D_LOAD_END As System.Windows.Forms.TextBox
+    Friend WithEvents btnSelPD_D_LOAD As System.Windows.Forms.Button
+    Friend WithEvents tbPD_D_LOAD As System.Windows.Forms.TextBox
+    Friend WithEvents lbPD_D_LOAD As System.Windows.Forms.Label
+    Friend WithEvents linkRangeOPL_D_LOAD As System.Windows.Forms.LinkLabel
+    Friend WithEvents lbSeparatorOPL_D_LOAD As System.Windows.Forms.Label
+    Friend WithEvents btnSelOPL_D_LOAD_END As System.Windows.Forms.Button
+    Friend WithEvents tbOPL_D_LOAD_END As System.Windows.Forms.TextBox
+    Friend WithEvents btnSelOPL_D_LOAD As System.Windows.Forms.Button
+    Friend WithEvents tbOPL_D_LOAD As System.Windows.Forms.TextBox
+    Friend WithEvents lbOPL_D_LOAD As System.Windows.Forms.Label
+    Friend WithEvents gbOplata As System.Windows.Forms.GroupBox
+    Friend WithEvents GridOplata As BCCAS.Data.GridView
+    Friend WithEvents GridPD As BCCAS.Data.GridView
+    Friend WithEvents btnShowDoc As System.Windows.Forms.Button
+    Friend WithEvents cntMnuGrid As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnuLock As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAuthorization As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DOGOVOR_RESIDENT_ID As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents DOG_ID As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents DOG_NPP As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents DOGOVOR_PR_CLOSE As BCCAS.Data.GridViewImageColumn
+    Friend WithEvents DOGOVOR_PR_LOAD As BCCAS.Data.GridViewImageColumn
+    Friend WithEvents DOGOVOR_NAMER As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents N_KONTR As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents D_KONTR As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents N_DOPSOGL As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents D_DOPSOGL As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents VID_KONTR As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents NAMEVID As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents IN_PART_NAMEP As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents IN_PART_KODS As BCCAS.Data.GridViewTextBoxColumn
+End Class

@@ -1,0 +1,57 @@
+Partial Class FrmGlobalSearch
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tabGlobalSearch As TabControl
+    Friend WithEvents tabResident As TabPage
+    Friend WithEvents tabDogovor As TabPage
+    Friend WithEvents tabUK As TabPage
+    Friend WithEvents lbNAMER As Label
+    Friend WithEvents tbOGRN As TextBox
+    Friend WithEvents lbOGRN As Label
+    Friend WithEvents tbKPP As TextBox
+    Friend WithEvents tbINN As TextBox
+    Friend WithEvents lbINN_KPP As Label
+    Friend WithEvents lbInnKppSeparator As Label
+    Friend WithEvents lbOKPOR As Label
+    Friend WithEvents tbOKPOR As TextBox
+    Friend WithEvents lbTELEX As Label
+    Friend WithEvents tbTELEX As TextBox
+    Friend WithEvents tbD_U_ISB_ID As TextBox
+    Friend WithEvents lbD_U_ISB_ID As Label
+    Friend WithEvents lbD_KONTR As Label
+    Friend WithEvents tbN_KONTR As TextBox
+    Friend WithEvents lbN_KONTR As Label
+    Friend WithEvents tbD_KONTR As TextBox
+    Friend WithEvents lbGroups As Label
+    Friend WithEvents lbResidents As Label
+    Friend WithEvents cmbGroups As ComboBox
+    Friend WithEvents cmbResidents As ComboBox
+    Friend WithEvents tbD_DOPSOGL As TextBox
+    Friend WithEvents lbD_DOPSOGL As Label
+    Friend WithEvents tbN_DOPSOGL As TextBox
+    Friend WithEvents lbN_DOPSOGL As Label
+    Friend WithEvents lbKVALK As Label
+    Friend WithEvents cmbNAMEV As ComboBox
+    Friend WithEvents cmbKVALK As ComboBox
+    Friend WithEvents tbSUMK As TextBox
+    Friend WithEvents lbSUMK As Label
+    Friend WithEvents tbD_END As TextBox
+    Friend WithEvents lbD_END As Label
+    Friend WithEvents tbPS_U_ISB_ID As TextBox
+    Friend WithEvents lbPS_U_ISB_ID As Label
+    Friend WithEvents lbN_PS As Label
+    Friend WithEvents tbN_PS As TextBox
+    Friend WithEvents lbN_PSSeparator_4 As Label
+    Friend WithEvents lbN_PSSeparator_3 As Label
+    Friend WithEvents lbN_PSSeparator_2 As Label
+    Friend WithEvents lbN_PSSeparator_1 As Label
+    Friend WithEvents tbPR_RES As TextBox
+    Friend WithEvents tbContractCode As TextBox
+    Friend WithEvents tbRegN2 As TextBox
+    Friend WithEvents tbRegN1 As TextBox
+    Friend WithEvents tbPS_D_KONTR As TextBox
+    Friend WithEvents lbPS_D_KONTR As Label
+    Friend WithEvents tbPS_N_KONTR As TextBox
+    Friend WithEvents lbPS_N_KONTR As Label
+    Friend WithEvents tbPS_D_END As TextBox
+End Class

@@ -1,0 +1,50 @@
+Partial Public Class FrmGlobalSearch
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lbPS_D_END As System.Windows.Forms.Label
+    Friend WithEvents cmbPS_NAMEV As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbPS_KVALK As System.Windows.Forms.ComboBox
+    Friend WithEvents lbPS_KVALK As System.Windows.Forms.Label
+    Friend WithEvents tbD_CLOSE As System.Windows.Forms.TextBox
+    Friend WithEvents lbD_CLOSE As System.Windows.Forms.Label
+    Friend WithEvents tabPD As System.Windows.Forms.TabPage
+    Friend WithEvents tbPD_U_ISB_ID As System.Windows.Forms.TextBox
+    Friend WithEvents lbPD_U_ISB_ID As System.Windows.Forms.Label
+    Friend WithEvents tbD_DOC As System.Windows.Forms.TextBox
+    Friend WithEvents lbD_DOC As System.Windows.Forms.Label
+    Friend WithEvents tbN_GTD As System.Windows.Forms.TextBox
+    Friend WithEvents lbN_GTD As System.Windows.Forms.Label
+    Friend WithEvents tbPD_SUM As System.Windows.Forms.TextBox
+    Friend WithEvents lbPD_SUM As System.Windows.Forms.Label
+    Friend WithEvents cmbPD_NAMEV As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbPD_VAL As System.Windows.Forms.ComboBox
+    Friend WithEvents lbPD_VAL As System.Windows.Forms.Label
+    Friend WithEvents tbKODD As System.Windows.Forms.TextBox
+    Friend WithEvents lbKODD As System.Windows.Forms.Label
+    Friend WithEvents gbResidents As System.Windows.Forms.GroupBox
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents btnSelD_END As System.Windows.Forms.Button
+    Friend WithEvents btnSelD_DOPSOGL As System.Windows.Forms.Button
+    Friend WithEvents btnSelD_KONTR As System.Windows.Forms.Button
+    Friend WithEvents btnSelD_KONTR_END As System.Windows.Forms.Button
+    Friend WithEvents tbD_KONTR_END As System.Windows.Forms.TextBox
+    Friend WithEvents lbSeparatorD_KONTR As System.Windows.Forms.Label
+    Friend WithEvents linkRangeD_KONTR As System.Windows.Forms.LinkLabel
+    Friend WithEvents linkRangeD_DOPSOGL As System.Windows.Forms.LinkLabel
+    Friend WithEvents lbSeparatorD_DOPSOGL As System.Windows.Forms.Label
+    Friend WithEvents btnSelD_DOPSOGL_END As System.Windows.Forms.Button
+    Friend WithEvents tbD_DOPSOGL_END As System.Windows.Forms.TextBox
+    Friend WithEvents linkRangeD_END As System.Windows.Forms.LinkLabel
+    Friend WithEvents lbSeparatorD_END As System.Windows.Forms.Label
+    Friend WithEvents btnSelD_END_END As System.Windows.Forms.Button
+    Friend WithEvents tbD_END_END As System.Windows.Forms.TextBox
+    Friend WithEvents gbDogovor As System.Windows.Forms.GroupBox
+    Friend WithEvents GridDogovor As BCCAS.Data.GridView
+    Friend WithEvents linkRangePS_D_KONTR As System.Windows.Forms.LinkLabel
+    Friend WithEvents lbSeparatorPS_D_KONTR As System.Windows.Forms.Label
+    Friend WithEvents btnSelPS_D_KONTR_END As System.Windows.Forms.Button
+    Friend WithEvents tbPS_D_KONTR_END As System.Windows.Forms.TextBox
+    Friend WithEvents btnSelPS_D_KONTR As System.Windows.Forms.Button
+    Friend WithEvents linkRangeD_CLOSE As System.Windows.Forms.LinkLabel
+    Friend WithEvents lbSeparatorD_CLOSE As System.Windows.Forms.Label
+End Class

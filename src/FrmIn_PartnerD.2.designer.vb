@@ -1,0 +1,4 @@
+Partial Class FrmIn_PartnerD
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class FrmMDI_DOGOVOR
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,65 @@
+Partial Class FrmMDI_OPLATA
+    Inherits System.Windows.Forms.Form
+
+
+    Friend WithEvents DocumentsContextMenu As ContextMenuStrip
+    Friend WithEvents menuAdd As ToolStripMenuItem
+    Friend WithEvents menuEdit As ToolStripMenuItem
+    Friend WithEvents menuDelete As ToolStripMenuItem
+    Friend WithEvents menuLock As ToolStripMenuItem
+    Friend WithEvents menuAuthorisation As ToolStripMenuItem
+    Public WithEvents menuFilter As ToolStripMenuItem
+    Friend WithEvents menuLog As ToolStripMenuItem
+    Friend WithEvents menuDublicate As ToolStripMenuItem
+    Friend WithEvents menuSort As ToolStripMenuItem
+    Friend WithEvents menuTotalSum As ToolStripMenuItem
+    Friend WithEvents DocumentsContextMenuFilter As ContextMenuStrip
+    Friend WithEvents menuFilterAll As ToolStripMenuItem
+    Friend WithEvents menuFilterNoAuthorise As ToolStripMenuItem
+    Friend WithEvents menuMass As ToolStripMenuItem
+    Friend WithEvents menuMassDelete As ToolStripMenuItem
+    Friend WithEvents menuMassUnlock As ToolStripMenuItem
+    Friend WithEvents menuMassLock As ToolStripMenuItem
+    Friend WithEvents menuMassAuthorisation As ToolStripMenuItem
+    Friend WithEvents menuMassUnauthorisation As ToolStripMenuItem
+    Friend WithEvents menuCopyValue As ToolStripMenuItem
+    Friend WithEvents menuSearch As ToolStripMenuItem
+    Friend WithEvents SplitContainerOplata As SplitContainer
+    Friend WithEvents GridOplata As BCCAS.Data.GridView
+    Friend WithEvents GridTotalSum As BCCAS.Data.GridView
+    Friend WithEvents txtTotalSum As Label
+    Friend WithEvents Progress As ProgressBar
+    Friend WithEvents pictureTotalSum As PictureBox
+    Friend WithEvents menuFilterAdvanced As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuFilterDirectionIN As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuFilterDirectionOUT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuFilterNoIdentification As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuFilterContractOptions As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuFilterContract As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuFilterCurrentContract As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuFilterCurrentContractNpp As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuFilterUKOptions As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuFilterUK As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuFilterCurrentUK As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuFilterContractTypeOptions As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuFilterContractType_12349 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuFilterContractType_56 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuFilterContractType_1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuFilterContractType_2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuFilterContractType_3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuFilterContractType_4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuFilterContractType_5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuFilterContractType_6 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuFilterContractType_9 As ToolStripMenuItem
+    Friend WithEvents TOTAL_VAL As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents TOTAL_VALP_SUM_TOTAL As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents TOTAL_VALP_SUM_IN As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents TOTAL_VALP_SUM_OUT As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents TOTAL_VALP_SUM_DELTA As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents TOTAL_VALK_SUM_TOTAL As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents TOTAL_VALK_SUM_IN As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents TOTAL_VALK_SUM_OUT As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents TOTAL_VALK_SUM_DELTA As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents menuFilterOtherDocument As ToolStripMenuItem
+    Friend WithEvents BANK_ID As BCCAS.Data.GridViewTextBoxColumn
+End Class

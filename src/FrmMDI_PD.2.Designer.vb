@@ -1,0 +1,66 @@
+Partial Class FrmMDI_PD
+    Inherits System.Windows.Forms.Form
+    Implements MDI.IMDI
+
+    Friend WithEvents DocumentsContextMenuFilter As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents menuFilterAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuFilterInSPD As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuFilterOutSPD As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DocumentsContextMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents menuAdd As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuEdit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuExclude As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuDelete As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuLock As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuAuthorisation As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuLog As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuFilter As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Progress As System.Windows.Forms.ProgressBar
+    Friend WithEvents menuMass As ToolStripMenuItem
+    Friend WithEvents menuMassDelete As ToolStripMenuItem
+    Friend WithEvents menuMassUnlock As ToolStripMenuItem
+    Friend WithEvents menuMassLock As ToolStripMenuItem
+    Friend WithEvents menuCopyValue As ToolStripMenuItem
+    Friend WithEvents menuSearch As ToolStripMenuItem
+    Friend WithEvents menuMassAuthorisation As ToolStripMenuItem
+    Friend WithEvents menuMassUnauthorisation As ToolStripMenuItem
+    Friend WithEvents menuMassExclude As ToolStripMenuItem
+    Friend WithEvents SplitContainerPD As SplitContainer
+    Friend WithEvents GridPD As BCCAS.Data.GridView
+    Friend WithEvents pictureTotalSum As PictureBox
+    Friend WithEvents txtTotalSum As Label
+    Friend WithEvents GridTotalSum As BCCAS.Data.GridView
+    Friend WithEvents menuFilterContractOptions As ToolStripMenuItem
+    Friend WithEvents menuFilterContract As ToolStripMenuItem
+    Friend WithEvents menuFilterCurrentContract As ToolStripMenuItem
+    Friend WithEvents menuFilterCurrentContractNpp As ToolStripMenuItem
+    Friend WithEvents menuFilterUKOptions As ToolStripMenuItem
+    Friend WithEvents menuFilterUK As ToolStripMenuItem
+    Friend WithEvents menuFilterCurrentUK As ToolStripMenuItem
+    Friend WithEvents menuFilterNoAuthorise As ToolStripMenuItem
+    Friend WithEvents menuFilterContractTypeOptions As ToolStripMenuItem
+    Friend WithEvents menuFilterContractType_12349 As ToolStripMenuItem
+    Friend WithEvents menuFilterContractType_56 As ToolStripMenuItem
+    Friend WithEvents menuFilterContractType_1 As ToolStripMenuItem
+    Friend WithEvents menuFilterContractType_2 As ToolStripMenuItem
+    Friend WithEvents menuFilterContractType_3 As ToolStripMenuItem
+    Friend WithEvents menuFilterContractType_4 As ToolStripMenuItem
+    Friend WithEvents menuFilterContractType_5 As ToolStripMenuItem
+    Friend WithEvents menuFilterContractType_6 As ToolStripMenuItem
+    Friend WithEvents menuFilterContractType_9 As ToolStripMenuItem
+    Friend WithEvents menuTotalSum As ToolStripMenuItem
+    Friend WithEvents TOTAL_VAL As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents TOTAL_VALP_SUM_TOTAL As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents TOTAL_VALP_SUM_OZHID_TOTAL As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents TOTAL_VALK_SUM_TOTAL As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents TOTAL_VALK_SUM_OZHID_TOTAL As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents BANK_ID As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents RESIDENT_ID As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents PD_ID As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents PS_ID As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents PR_CLOSE As BCCAS.Data.GridViewImageColumn
+    Friend WithEvents PR_LOAD As BCCAS.Data.GridViewImageColumn
+    Friend WithEvents PRIZ_138_TEXT As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents N_PS As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents D_PS As BCCAS.Data.GridViewTextBoxColumn
+End Class

@@ -1,0 +1,4 @@
+Partial Class FrmMainNew
+    Inherits System.Windows.Forms.Form
+
+End Class

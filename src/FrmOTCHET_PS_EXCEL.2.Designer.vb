@@ -1,0 +1,4 @@
+Partial Class FrmOTCHET_PS_EXCEL
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,50 @@
+Partial Class FrmOplata_VBKD
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents cmbTYPE As System.Windows.Forms.ComboBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents chkPRIZ_FIX As System.Windows.Forms.CheckBox
+    Friend WithEvents lbPRIZ_FIX As System.Windows.Forms.Label
+    Friend WithEvents tbN_KOR As System.Windows.Forms.TextBox
+    Friend WithEvents Label80 As System.Windows.Forms.Label
+    Friend WithEvents tbD_AVANS As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents cmbPRIZ_138 As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbPR_PRED_DOC As System.Windows.Forms.ComboBox
+    Friend WithEvents Label60 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents cmbNameKOD_VAL As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbKOD_VAL As System.Windows.Forms.ComboBox
+    Friend WithEvents lbD_AVANS As System.Windows.Forms.Label
+    Friend WithEvents tbU_ISB_ID As System.Windows.Forms.TextBox
+    Friend WithEvents txtU_ISB_ID As System.Windows.Forms.Label
+    Friend WithEvents tbD_SPR_PRED As System.Windows.Forms.TextBox
+    Friend WithEvents tbPRIM_BANK As System.Windows.Forms.TextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents cmbPR_CASH As System.Windows.Forms.ComboBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Private WithEvents btnPrim_Info As System.Windows.Forms.PictureBox
+    Friend WithEvents tbPRIM_Full As System.Windows.Forms.TextBox
+    Friend WithEvents Label85 As System.Windows.Forms.Label
+    Friend WithEvents tabs As System.Windows.Forms.TabControl
+    Friend WithEvents tabMain As System.Windows.Forms.TabPage
+    Friend WithEvents tabDop As System.Windows.Forms.TabPage
+    Friend WithEvents gbZarubezhSchet As System.Windows.Forms.GroupBox
+    Friend WithEvents tbZarubezhSchet_SWIFT As System.Windows.Forms.TextBox
+    Friend WithEvents tbZarubezhSchet_BankName As System.Windows.Forms.TextBox
+    Friend WithEvents btnZarubezhSchet_Add As System.Windows.Forms.Button
+    Friend WithEvents btnZarubezhSchet_Find As System.Windows.Forms.Button
+    Friend WithEvents cmbZARUBEZH_SCHET As System.Windows.Forms.ComboBox
+    Friend WithEvents txtZarubezhSchet As System.Windows.Forms.Label
+    Friend WithEvents txtKodsInBank As System.Windows.Forms.Label
+    Friend WithEvents cmbKODS_IN_BANK As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbKodsInBank_CountryName As System.Windows.Forms.ComboBox
+    Friend WithEvents gbTHIRD_PARTY As Windows.Forms.GroupBox
+    Friend WithEvents tbTHIRD_PARTY_KODS_NAME As Windows.Forms.TextBox
+    Friend WithEvents tbTHIRD_PARTY_KODS As Windows.Forms.TextBox
+    Friend WithEvents btnFindThirdParty As Windows.Forms.Button
+    Friend WithEvents txtTHIRD_PARTY As Windows.Forms.Label
+    Friend WithEvents txtTHIRD_PARTY_KODS As Windows.Forms.Label
+    Friend WithEvents tbTHIRD_PARTY_INN As Windows.Forms.TextBox
+End Class

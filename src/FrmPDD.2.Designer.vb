@@ -1,0 +1,50 @@
+Partial Class FrmPDD
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents pnlSprInfo As System.Windows.Forms.Panel
+    Friend WithEvents BtnAutor As System.Windows.Forms.Button
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents tbDOLUpolnomB As System.Windows.Forms.TextBox
+    Friend WithEvents cmbFIOUpolnomB As System.Windows.Forms.ComboBox
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents tbDOLUpolnomR1 As System.Windows.Forms.TextBox
+    Friend WithEvents cmbFIOUpolnomR1 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents cmbFIOUpolnomR2 As System.Windows.Forms.ComboBox
+    Friend WithEvents tbDOLUpolnomR2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents BtnClrPS As System.Windows.Forms.Button
+    Friend WithEvents btnFindPS As System.Windows.Forms.Button
+    Friend WithEvents gbLoad As System.Windows.Forms.GroupBox
+    Friend WithEvents txtD_LOAD As System.Windows.Forms.Label
+    Friend WithEvents txtD_AUTHORISE As System.Windows.Forms.Label
+    Friend WithEvents tbD_AUTHORISE As System.Windows.Forms.TextBox
+    Friend WithEvents tbD_LOAD As System.Windows.Forms.TextBox
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents tbNPP_First As System.Windows.Forms.TextBox
+    Friend WithEvents tbNPP_Last As System.Windows.Forms.TextBox
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents tbVEKSEL As System.Windows.Forms.TextBox
+    Friend WithEvents tbD_OZHID As System.Windows.Forms.TextBox
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents cmbPRIZ_POST As System.Windows.Forms.ComboBox
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents tbD_IZM_FOR_KOR As System.Windows.Forms.TextBox
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents Label43 As System.Windows.Forms.Label
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents cmbKODS As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbName_KODS As System.Windows.Forms.ComboBox
+    Friend WithEvents ToolTipKODD As System.Windows.Forms.ToolTip
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents tbD_ACCEPT As System.Windows.Forms.TextBox
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+End Class

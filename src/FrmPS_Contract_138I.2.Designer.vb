@@ -1,0 +1,50 @@
+Partial Class FrmPS_Contract_138I
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tbD_PRED As System.Windows.Forms.TextBox
+    Friend WithEvents Label55 As System.Windows.Forms.Label
+    Friend WithEvents tbD_PRED_PEREOF As System.Windows.Forms.TextBox
+    Friend WithEvents Label58 As System.Windows.Forms.Label
+    Friend WithEvents BtnPS_MOD As System.Windows.Forms.Button
+    Friend WithEvents Label59 As System.Windows.Forms.Label
+    Friend WithEvents tbD_SIGN_PEREOF As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox9 As System.Windows.Forms.GroupBox
+    Friend WithEvents tbD_KONTR As System.Windows.Forms.TextBox
+    Friend WithEvents Label60 As System.Windows.Forms.Label
+    Friend WithEvents tbN_KONTR As System.Windows.Forms.TextBox
+    Friend WithEvents Label61 As System.Windows.Forms.Label
+    Friend WithEvents btnFindDogovor As System.Windows.Forms.Button
+    Friend WithEvents tbD_DOPSOGL As System.Windows.Forms.TextBox
+    Friend WithEvents Label62 As System.Windows.Forms.Label
+    Friend WithEvents tbN_DOPSOGL As System.Windows.Forms.TextBox
+    Friend WithEvents Label88 As System.Windows.Forms.Label
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents cmbO_CLOSE As System.Windows.Forms.ComboBox
+    Friend WithEvents BtnClrDogovor As System.Windows.Forms.Button
+    Friend WithEvents GpbIN_PART As System.Windows.Forms.GroupBox
+    Friend WithEvents btnSelectVID_USLUG As System.Windows.Forms.Button
+    Friend WithEvents gridPartners As BCCAS.Data.GridView
+    Friend WithEvents tbSub As System.Windows.Forms.TextBox
+    Friend WithEvents TabPerevod As System.Windows.Forms.TabPage
+    Friend WithEvents btnAddPerevod As System.Windows.Forms.Button
+    Friend WithEvents tbD_OFORM_PEREVOD As System.Windows.Forms.TextBox
+    Friend WithEvents mtbREGNB1 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label48 As System.Windows.Forms.Label
+    Friend WithEvents Label47 As System.Windows.Forms.Label
+    Friend WithEvents Label46 As System.Windows.Forms.Label
+    Friend WithEvents Label45 As System.Windows.Forms.Label
+    Friend WithEvents btnDelPerevod As System.Windows.Forms.Button
+    Friend WithEvents btnDownPerevod As System.Windows.Forms.Button
+    Friend WithEvents btnUpPerevod As System.Windows.Forms.Button
+    Friend WithEvents tbREGNB2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents tbD_CLOSE As System.Windows.Forms.TextBox
+    Friend WithEvents TabPS_MOD As System.Windows.Forms.TabPage
+    Friend WithEvents tbN_DOC_PEREOF As System.Windows.Forms.TextBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents cmbTYPE_PS_NAPRAV As System.Windows.Forms.ComboBox
+    Friend WithEvents tbDATE_DOC_PRED As System.Windows.Forms.TextBox
+    Friend WithEvents cmbTYPE_DOC_PRED As System.Windows.Forms.ComboBox
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+End Class

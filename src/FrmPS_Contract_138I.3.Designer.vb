@@ -1,0 +1,51 @@
+Partial Class FrmPS_Contract_138I
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tbNAMEB_OFORM As System.Windows.Forms.TextBox
+    Friend WithEvents tbDATE_PS_NAPRAV As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents Label43 As System.Windows.Forms.Label
+    Friend WithEvents Label44 As System.Windows.Forms.Label
+    Friend WithEvents Label49 As System.Windows.Forms.Label
+    Friend WithEvents tbN_RAZR As System.Windows.Forms.TextBox
+    Friend WithEvents tbD_RAZR As System.Windows.Forms.TextBox
+    Friend WithEvents tbSUM_RAZR As System.Windows.Forms.TextBox
+    Friend WithEvents Label67 As System.Windows.Forms.Label
+    Friend WithEvents Label53 As System.Windows.Forms.Label
+    Friend WithEvents mchkF1_VBK_R7_2_2_DAYS As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label51 As System.Windows.Forms.Label
+    Friend WithEvents chkF1_VBK_R7_2_1_PRIZ As System.Windows.Forms.CheckBox
+    Friend WithEvents tbDEND As System.Windows.Forms.TextBox
+    Friend WithEvents btnEditPerevod As System.Windows.Forms.Button
+    Friend WithEvents PnlPerevod As System.Windows.Forms.Panel
+    Friend WithEvents GridPerevod As BCCAS.Data.GridView
+    Friend WithEvents btnFillNAMEB_OFORM As System.Windows.Forms.Button
+    Friend WithEvents lbPR_PS As System.Windows.Forms.Label
+    Friend WithEvents lbStar As System.Windows.Forms.Label
+    Friend WithEvents PEREVOD_ID As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents PR_PS As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents REGNB As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents D_OFORM_PEREVOD As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents D_CLOSE As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents O_CLOSE As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents Label75 As System.Windows.Forms.Label
+    Friend WithEvents tbNameVALKRazr As System.Windows.Forms.TextBox
+    Friend WithEvents tbVALKRazr As System.Windows.Forms.TextBox
+    Friend WithEvents PnlBVK As System.Windows.Forms.Panel
+    Friend WithEvents TabVBK As System.Windows.Forms.TabPage
+    Friend WithEvents TabOplata_VBK As System.Windows.Forms.TabPage
+    Friend WithEvents gridOplata_VBK As BCCAS.Data.GridView
+    Friend WithEvents TabSPR_CONFIRM_VBK As System.Windows.Forms.TabPage
+    Friend WithEvents gridSPR_CONFIRM_VBK As BCCAS.Data.GridView
+    Friend WithEvents chkPerevod As System.Windows.Forms.CheckBox
+    Friend WithEvents cmbKodContract As System.Windows.Forms.ComboBox
+    Friend WithEvents chkPRIZ_NOT_USE As System.Windows.Forms.CheckBox
+    Friend WithEvents Label56 As System.Windows.Forms.Label
+    Friend WithEvents btnDeleteOplataVBK As System.Windows.Forms.Button
+    Friend WithEvents btnEditOplataVBK As System.Windows.Forms.Button
+    Friend WithEvents btnAddOplataVBK As System.Windows.Forms.Button
+    Friend WithEvents btnDeleteSprConfirmVBK As System.Windows.Forms.Button
+    Friend WithEvents btnEditSprConfirmVBK As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,49 @@
+Partial Class FrmPS_Contract_138I
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents D_AVANS As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents D_OZHID As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents OPLATA_VBK_KODS As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents KOR As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents N_KOR As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents KODS_IN_BANK As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents TYPE As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents TYPE_99010 As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents PRIM As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents OPLATA_VBK_REGNB As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents REGNB_KOR As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents DKOR As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents UNI_ID As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents D_LOAD As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents PRIZ_138 As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents PRIZ_FIX As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents GroupBox11 As System.Windows.Forms.GroupBox
+    Friend WithEvents tbU_ISB_ID As System.Windows.Forms.TextBox
+    Friend WithEvents Label70 As System.Windows.Forms.Label
+    Friend WithEvents Label71 As System.Windows.Forms.Label
+    Friend WithEvents Label72 As System.Windows.Forms.Label
+    Friend WithEvents tbD_LOAD As System.Windows.Forms.TextBox
+    Friend WithEvents tbD_AUTHORISE As System.Windows.Forms.TextBox
+    Friend WithEvents TabSaldo As System.Windows.Forms.TabPage
+    Friend WithEvents gridSaldo As BCCAS.Data.GridView
+    Friend WithEvents GridViewTextBoxColumn2 As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents GridViewTextBoxColumn9 As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents GridViewTextBoxColumn10 As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents GridViewTextBoxColumn12 As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents GridViewTextBoxColumn13 As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents GridViewTextBoxColumn31 As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents GridViewTextBoxColumn32 As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents GridViewTextBoxColumn33 As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents pnlZadolFormula As System.Windows.Forms.Panel
+    Friend WithEvents Label103 As System.Windows.Forms.Label
+    Friend WithEvents Label102 As System.Windows.Forms.Label
+    Friend WithEvents Label101 As System.Windows.Forms.Label
+    Friend WithEvents Label100 As System.Windows.Forms.Label
+    Friend WithEvents Label99 As System.Windows.Forms.Label
+    Friend WithEvents Label98 As System.Windows.Forms.Label
+    Friend WithEvents lbZadolFormula1 As System.Windows.Forms.Label
+    Friend WithEvents lbZadolFormula As System.Windows.Forms.Label
+    Friend WithEvents Label76 As System.Windows.Forms.Label
+    Friend WithEvents Label74 As System.Windows.Forms.Label
+    Friend WithEvents Label73 As System.Windows.Forms.Label
+End Class

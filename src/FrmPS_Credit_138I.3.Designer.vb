@@ -1,0 +1,54 @@
+Partial Class FrmPS_Credit_138I
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tbD_PS As System.Windows.Forms.TextBox
+    Friend WithEvents Label81 As System.Windows.Forms.Label
+    Friend WithEvents BtnAutor As System.Windows.Forms.Button
+    Friend WithEvents Label82 As System.Windows.Forms.Label
+    Friend WithEvents cmbVID_USLUG As System.Windows.Forms.ComboBox
+    Friend WithEvents TTKodUsl As System.Windows.Forms.ToolTip
+    Friend WithEvents BtnRekvFromSprav As System.Windows.Forms.Button
+    Friend WithEvents cmbF2_R62_G1 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label83 As System.Windows.Forms.Label
+    Friend WithEvents PnlZadol As System.Windows.Forms.Panel
+    Friend WithEvents btnAddZadol As System.Windows.Forms.Button
+    Friend WithEvents btnEditZadol As System.Windows.Forms.Button
+    Friend WithEvents btnDelZadol As System.Windows.Forms.Button
+    Friend WithEvents gridZADOL As System.Windows.Forms.DataGrid
+    Friend WithEvents Label84 As System.Windows.Forms.Label
+    Friend WithEvents tbD_PRED As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox10 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnFindDogovor As System.Windows.Forms.Button
+    Friend WithEvents tbD_DOPSOGL As System.Windows.Forms.TextBox
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents tbD_KONTR As System.Windows.Forms.TextBox
+    Friend WithEvents tbN_DOPSOGL As System.Windows.Forms.TextBox
+    Friend WithEvents Label88 As System.Windows.Forms.Label
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents tbN_KONTR As System.Windows.Forms.TextBox
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents Label89 As System.Windows.Forms.Label
+    Friend WithEvents tbF2_R62_G3_DATE As System.Windows.Forms.TextBox
+    Friend WithEvents BtnClrDogovor As System.Windows.Forms.Button
+    Friend WithEvents GpbIN_PART As System.Windows.Forms.GroupBox
+    Friend WithEvents tbInPartner As System.Windows.Forms.TextBox
+    Friend WithEvents tbKod As System.Windows.Forms.TextBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents tbCountry As System.Windows.Forms.TextBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents tbPRIM As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents tbNAMEB_OFORM As System.Windows.Forms.TextBox
+    Friend WithEvents tbN_DOC_PEREOF As System.Windows.Forms.TextBox
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents tbD_SIGN_PEREOF As System.Windows.Forms.TextBox
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents tbD_PS_MOD As System.Windows.Forms.TextBox
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents tbD_PRED_PEREOF As System.Windows.Forms.TextBox
+    Friend WithEvents BtnPS_MOD As System.Windows.Forms.Button
+    Friend WithEvents Label44 As System.Windows.Forms.Label
+    Friend WithEvents tbN_PS_MOD As System.Windows.Forms.TextBox
+    Friend WithEvents Label56 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,8 @@
+Partial Public Class FrmPS_Credit_138I
+    Inherits System.Windows.Forms.Form
+
+#Region " Windows Form Designer generated code "
+
+#End Region
+
+End Class

@@ -1,0 +1,56 @@
+Partial Class FrmPS_Credit_138I
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tbNameVALKZaim As TextBox
+    Friend WithEvents tbVALKZaim As TextBox
+    Friend WithEvents TabOplata_VBK As TabPage
+    Friend WithEvents TabSPR_CONFIRM_VBK As TabPage
+    Friend WithEvents gridOplata_VBK As BCCAS.Data.GridView
+    Friend WithEvents gridSPR_CONFIRM_VBK As BCCAS.Data.GridView
+    Friend WithEvents Label45 As Label
+    Friend WithEvents Label11 As Label
+    Friend WithEvents chkPerevod As CheckBox
+    Friend WithEvents chkPRIZ_NOT_USE As CheckBox
+    Friend WithEvents Label19 As Label
+    Friend WithEvents btnDeleteOplataVBK As Button
+    Friend WithEvents btnEditOplataVBK As Button
+    Friend WithEvents btnAddOplataVBK As Button
+    Friend WithEvents btnDeleteSprConfirmVBK As Button
+    Friend WithEvents btnEditSprConfirmVBK As Button
+    Friend WithEvents btnAddSprConfirmVBK As Button
+    Friend WithEvents GroupBox1 As GroupBox
+    Friend WithEvents tbD_PRED_PROJECT_DOG As TextBox
+    Friend WithEvents Label60 As Label
+    Friend WithEvents tbD_PRED_SIGNED_DOG As TextBox
+    Friend WithEvents Label61 As Label
+    Friend WithEvents tbF2_R64_USL As TextBox
+    Friend WithEvents Label78 As Label
+    Friend WithEvents Label94 As Label
+    Friend WithEvents tbDGR As TextBox
+    Friend WithEvents DOG_IN_PART_ID As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents PARTNER_ID As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents NPP As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents NAMEP As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents NAMES As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents KODS As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents PD_VBK_ID As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents SPR_CONFIRM_VBK_NPP_VBK As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents N_GTD As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents D_DOC As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents KODD As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents KODD_XML As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents SPR_CONFIRM_VBK_DIRECTION As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents SPR_CONFIRM_VBK_VALP As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents SPR_CONFIRM_VBK_SUMP As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents SPR_CONFIRM_VBK_VALK As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents SPR_CONFIRM_VBK_SUMK As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents PRIZ_POST As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents SPR_CONFIRM_VBK_D_OZHID As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents SPR_CONFIRM_VBK_KOR As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents SPR_CONFIRM_VBK_N_KOR As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents SPR_CONFIRM_VBK_KODS As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents PRIM_VBK As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents SPR_CONFIRM_VBK_REGNB As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents SPR_CONFIRM_VBK_REGNB_KOR As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents SPR_CONFIRM_VBK_DKOR As BCCAS.Data.GridViewTextBoxColumn
+End Class

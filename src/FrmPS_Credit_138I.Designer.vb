@@ -1,0 +1,53 @@
+Partial Class FrmPS_Credit_138I
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents tbKVALK As System.Windows.Forms.TextBox
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents tbNameValw As System.Windows.Forms.TextBox
+    Friend WithEvents TabPerevod As System.Windows.Forms.TabPage
+    Friend WithEvents TabPS_MOD As System.Windows.Forms.TabPage
+    Friend WithEvents TabPS_DR As System.Windows.Forms.TabPage
+    Friend WithEvents TabPodpisi As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents cmbFIOUpolnomR2 As System.Windows.Forms.ComboBox
+    Friend WithEvents tbDatePodpisiR2 As System.Windows.Forms.TextBox
+    Friend WithEvents tbDOLUpolnomR2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents tbDOLUpolnomR1 As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbFIOUpolnomR1 As System.Windows.Forms.ComboBox
+    Friend WithEvents tbDatePodpisiR1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents tbDOLUpolnomB As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbFIOUpolnomB As System.Windows.Forms.ComboBox
+    Friend WithEvents tbDatePodpisiB As System.Windows.Forms.TextBox
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents tbF2_R3_G8 As System.Windows.Forms.TextBox
+    Friend WithEvents Label43 As System.Windows.Forms.Label
+    Friend WithEvents tbF2_R3_G10 As System.Windows.Forms.TextBox
+    Friend WithEvents btnTransh As System.Windows.Forms.Button
+    Friend WithEvents TabPaymentCredit As System.Windows.Forms.TabPage
+    Friend WithEvents Label49 As System.Windows.Forms.Label
+    Friend WithEvents Label50 As System.Windows.Forms.Label
+    Friend WithEvents tbF2_R61_G1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label51 As System.Windows.Forms.Label
+    Friend WithEvents cmbF2_R61_G2 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label52 As System.Windows.Forms.Label
+    Friend WithEvents tbF2_R61_G3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label53 As System.Windows.Forms.Label
+    Friend WithEvents tbF2_R61_G4 As System.Windows.Forms.TextBox
+    Friend WithEvents TabZadolgnost As System.Windows.Forms.TabPage
+    Friend WithEvents Label54 As System.Windows.Forms.Label
+    Friend WithEvents Label55 As System.Windows.Forms.Label
+    Friend WithEvents tbNAMEV As System.Windows.Forms.TextBox
+    Friend WithEvents Label57 As System.Windows.Forms.Label
+End Class

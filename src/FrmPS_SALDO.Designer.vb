@@ -1,0 +1,49 @@
+Partial Class FrmPS_SALDO
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents chkVID_KONTR_9 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents cmbKVALK As System.Windows.Forms.ComboBox
+    Friend WithEvents rbtnAll As System.Windows.Forms.RadioButton
+    Friend WithEvents tbDSOST As System.Windows.Forms.TextBox
+    Friend WithEvents tbN_PS_C As System.Windows.Forms.TextBox
+    Friend WithEvents tbN_PS_PO As System.Windows.Forms.TextBox
+    Friend WithEvents tbD_PS_C As System.Windows.Forms.TextBox
+    Friend WithEvents tbD_PS_PO As System.Windows.Forms.TextBox
+    Friend WithEvents tbD_PRED_C As System.Windows.Forms.TextBox
+    Friend WithEvents tbD_PRED_PO As System.Windows.Forms.TextBox
+    Friend WithEvents tbDKONTR_C As System.Windows.Forms.TextBox
+    Friend WithEvents tbDKONTR_PO As System.Windows.Forms.TextBox
+    Friend WithEvents tbDEND_C As System.Windows.Forms.TextBox
+    Friend WithEvents tbDEND_PO As System.Windows.Forms.TextBox
+    Friend WithEvents tbD_PS_MOD_C As System.Windows.Forms.TextBox
+    Friend WithEvents tbD_PS_MOD_PO As System.Windows.Forms.TextBox
+    Friend WithEvents tbD_DPRED_PEREOF_C As System.Windows.Forms.TextBox
+    Friend WithEvents tbD_PRED_PEREOF_PO As System.Windows.Forms.TextBox
+    Friend WithEvents tbD_CLOSE_C As System.Windows.Forms.TextBox
+    Friend WithEvents tbD_CLOSE_PO As System.Windows.Forms.TextBox
+    Friend WithEvents tbNameV As System.Windows.Forms.TextBox
+End Class

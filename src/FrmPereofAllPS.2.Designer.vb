@@ -1,0 +1,51 @@
+Partial Class FrmPereofAllPS
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GbResidents As System.Windows.Forms.GroupBox
+    Friend WithEvents cmbResidents As System.Windows.Forms.ComboBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents btnFindResident As System.Windows.Forms.Button
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents cbD_SIGN_EQ_D_BEGIN As System.Windows.Forms.CheckBox
+    Friend WithEvents gbPEREOF_OSN As System.Windows.Forms.GroupBox
+    Friend WithEvents rbPEREOF_OSN_p8_9 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbChangeResidentInfo As System.Windows.Forms.RadioButton
+    Friend WithEvents tbPRIM As System.Windows.Forms.TextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents tbD_PRED_PEREOF As System.Windows.Forms.TextBox
+    Friend WithEvents txtD_PRED_PEREOF As System.Windows.Forms.Label
+    Friend WithEvents tbD_SIGN_PEREOF As System.Windows.Forms.TextBox
+    Friend WithEvents tbD_PS_MOD As System.Windows.Forms.TextBox
+    Friend WithEvents tbN_DOC_PEREOF As System.Windows.Forms.TextBox
+    Friend WithEvents txtD_SIGN_PEREOF As System.Windows.Forms.Label
+    Friend WithEvents txtN_DOC_PEREOF As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents gbDOC_PRED As System.Windows.Forms.GroupBox
+    Friend WithEvents tbDATE_DOC_PRED As System.Windows.Forms.TextBox
+    Friend WithEvents cmbTYPE_DOC_PRED As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents tbPathToFile As System.Windows.Forms.TextBox
+    Friend WithEvents BtnFolderBrowser As System.Windows.Forms.Button
+    Friend WithEvents ChkPrintToFile As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkPrintToPrinter As System.Windows.Forms.CheckBox
+    Friend WithEvents FolderBrowserDialog1 As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents btnPereof As System.Windows.Forms.Button
+    Friend WithEvents BtnExit As System.Windows.Forms.Button
+    Friend WithEvents tbNAMEB_OFORM As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents tabPS_Pereof As System.Windows.Forms.TabControl
+    Friend WithEvents tabListPS As System.Windows.Forms.TabPage
+    Friend WithEvents tabPereof As System.Windows.Forms.TabPage
+    Friend WithEvents tabPrint As System.Windows.Forms.TabPage
+    Friend WithEvents grbPS_OPEN As System.Windows.Forms.GroupBox
+    Friend WithEvents gridPS As BCCAS.Data.GridView
+    Friend WithEvents pbPereofPS As ProgressBar
+    Friend WithEvents tabVBKInfo As TabPage
+    Friend WithEvents gbUpolnomR2 As GroupBox
+    Friend WithEvents cmbFIOUpolnomR2 As ComboBox
+    Friend WithEvents tbDatePodpisiR2 As TextBox
+    Friend WithEvents tbDOLUpolnomR2 As TextBox
+    Friend WithEvents Label34 As Label
+    Friend WithEvents Label32 As Label
+End Class

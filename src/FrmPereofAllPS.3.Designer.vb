@@ -1,0 +1,57 @@
+Partial Class FrmPereofAllPS
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label31 As Label
+    Friend WithEvents gbUpolnomR1 As GroupBox
+    Friend WithEvents tbDOLUpolnomR1 As ComboBox
+    Friend WithEvents cmbFIOUpolnomR1 As ComboBox
+    Friend WithEvents tbDatePodpisiR1 As TextBox
+    Friend WithEvents Label33 As Label
+    Friend WithEvents Label30 As Label
+    Friend WithEvents Label29 As Label
+    Friend WithEvents GroupBox5 As GroupBox
+    Friend WithEvents tbDOLUpolnomB As ComboBox
+    Friend WithEvents cmbFIOUpolnomB As ComboBox
+    Friend WithEvents tbDatePodpisiB As TextBox
+    Friend WithEvents Label28 As Label
+    Friend WithEvents Label27 As Label
+    Friend WithEvents Label26 As Label
+    Friend WithEvents rbNotChange As RadioButton
+    Friend WithEvents rbClearInformation As RadioButton
+    Friend WithEvents rbAddInformation As RadioButton
+    Friend WithEvents chkCreateDirectory As CheckBox
+    Friend WithEvents rbPdf As RadioButton
+    Friend WithEvents rbDoc As RadioButton
+    Friend WithEvents lbFormat As Label
+    Friend WithEvents btnFillNAMEB_OFORM As Button
+    Friend WithEvents TTNameBOform As ToolTip
+    Friend WithEvents tbD_END_NEW As TextBox
+    Friend WithEvents txtPEREOF_OSN_p8_8 As Label
+    Friend WithEvents rbPEREOF_OSN_p8_8 As RadioButton
+    Friend WithEvents btnProtokol As Button
+    Friend WithEvents chkFromDogovor As CheckBox
+    Friend WithEvents btnFiltr As Button
+    Friend WithEvents btnFindG As Button
+    Friend WithEvents cmbGroups As ComboBox
+    Friend WithEvents Label4 As Label
+    Friend WithEvents lbCopies As Label
+    Friend WithEvents nudCopies As NumericUpDown
+    Friend WithEvents ChkPrintVBK As CheckBox
+    Friend WithEvents ChkPrintPS As CheckBox
+    Friend WithEvents RESIDENT_ID As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents PS_ID As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents D_PS As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents N_PS As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents NAMER As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents N_KONTR As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents D_KONTR As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents D_END As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents KVALK As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents SUMK As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents N_PS_MOD_LAST As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents D_PS_MOD_LAST As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents OSN_PEREOF_LAST As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents INN As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents TYPE As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents DGR As BCCAS.Data.GridViewTextBoxColumn
+End Class

@@ -1,0 +1,56 @@
+Partial Class FrmRaspOplataSPR_CONFIRM
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents A_D_PRED_BANK As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents AN_PD_ID As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents AN_N_PS As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents AN_N_GTD As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents AN_KODD As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents AN_DIRECTION As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents AN_D_DOC As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents AN_VALK As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents AN_SUMK As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents AN_SUM_RASPR As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents AN_SUM_RASPR_THIS_OPLATA As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents AN_D_RASPR_THIS_OPLATA As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents AN_SUM_OST As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents AN_SPR_ID As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents AN_NPP As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents AN_D_PRED As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents AN_D_PRED_BANK As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents gridHand As BCCAS.Data.GridView
+    Friend WithEvents H_PD_ID As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents H_N_PS As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents H_N_GTD As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents H_KODD As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents H_DIRECTION As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents H_D_DOC As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents H_VALK As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents H_SUMK As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents H_SUM_RASPR As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents H_SUM_RASPR_THIS_OPLATA As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents H_D_RASPR_THIS_OPLATA As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents H_SUM_OST As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents H_SPR_ID As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents H_NPP As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents H_D_PRED As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents H_D_PRED_BANK As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents HN_PD_ID As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents HN_PD_DOG_ID As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents HN_N_PS As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents HN_N_GTD As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents HN_KODD As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents HN_DIRECTION As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents HN_D_DOC As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents HN_VALK As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents HN_SUMK As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents HN_SUM_RASPR As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents HN_SUM_RASPR_THIS_OPLATA As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents HN_D_RASPR_THIS_OPLATA As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents HN_SUM_OST As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents HN_SPR_ID As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents HN_NPP As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents HN_D_PRED As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents HN_D_PRED_BANK As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents gridHandN As BCCAS.Data.GridView
+End Class

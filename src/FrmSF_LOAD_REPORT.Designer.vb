@@ -1,0 +1,55 @@
+Partial Class FrmSF_LOAD_REPORT
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents gbRes As System.Windows.Forms.GroupBox
+    Friend WithEvents btnFindResident As System.Windows.Forms.Button
+    Friend WithEvents cmbResidents As System.Windows.Forms.ComboBox
+    Friend WithEvents gbPS As System.Windows.Forms.GroupBox
+    Friend WithEvents cmbPS As System.Windows.Forms.ComboBox
+    Friend WithEvents btnFindPS As System.Windows.Forms.Button
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents tbD_SF_END As System.Windows.Forms.TextBox
+    Friend WithEvents tbD_LOAD_END As System.Windows.Forms.TextBox
+    Friend WithEvents tbD_SF_BEG As System.Windows.Forms.TextBox
+    Friend WithEvents tbD_LOAD_BEG As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents btnClear As System.Windows.Forms.Button
+    Friend WithEvents btnPrint As System.Windows.Forms.Button
+    Friend WithEvents gridSF As BCCAS.Data.GridView
+    Friend WithEvents cmbVBK_RESULT As System.Windows.Forms.ComboBox
+    Friend WithEvents btnExcel As System.Windows.Forms.Button
+    Friend WithEvents gbNotVBK As System.Windows.Forms.GroupBox
+    Friend WithEvents chkNotVBK12 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkNotVBK10 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkNotVBK11 As System.Windows.Forms.CheckBox
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents btnShowPD As System.Windows.Forms.Button
+    Friend WithEvents btnShowSF As System.Windows.Forms.Button
+    Friend WithEvents btnMonth_D_SF_END As System.Windows.Forms.Button
+    Friend WithEvents btnMonth_D_LOAD_END As System.Windows.Forms.Button
+    Friend WithEvents btnMonth_D_SF_BEG As System.Windows.Forms.Button
+    Friend WithEvents btnMonth_D_LOAD_BEG As System.Windows.Forms.Button
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnFindG As System.Windows.Forms.Button
+    Friend WithEvents cmbGroups As System.Windows.Forms.ComboBox
+    Friend WithEvents STAT_ID As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents VBK_STATUS As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents D_LOAD As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents REGNUM As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents NAMER As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents N_PS As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents PR_N_RAZDEL_VBK As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents G04 As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents G03_OGRN As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents G03_INN As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents G03_KPP As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents G07_KOD As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents G07_STOIM As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents G06_KOD As BCCAS.Data.GridViewTextBoxColumn
+End Class

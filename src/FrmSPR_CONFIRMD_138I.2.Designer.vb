@@ -1,0 +1,56 @@
+Partial Class FrmSPR_CONFIRMD_138I
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cmbNameVALK As System.Windows.Forms.ComboBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents LN_PS As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents tbD_PRED_BANK As System.Windows.Forms.TextBox
+    Friend WithEvents BtnAutor As System.Windows.Forms.Button
+    Friend WithEvents btnTuner As System.Windows.Forms.Button
+    Friend WithEvents tbUNI_ID As System.Windows.Forms.TextBox
+    Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents chkPR_NOT_CALC As System.Windows.Forms.CheckBox
+    Friend WithEvents TabSPR_CONFIRM As System.Windows.Forms.TabControl
+    Friend WithEvents TabOSNOV As System.Windows.Forms.TabPage
+    Friend WithEvents TabDopInfo As System.Windows.Forms.TabPage
+    Friend WithEvents tbD_KONTR_SROK As System.Windows.Forms.TextBox
+    Friend WithEvents cmbKONTR_SROK As System.Windows.Forms.ComboBox
+    Friend WithEvents Label55 As System.Windows.Forms.Label
+    Friend WithEvents tbKONTR_SROK_PS As System.Windows.Forms.TextBox
+    Friend WithEvents tbKONTR_SROK_DOGOVOR As System.Windows.Forms.TextBox
+    Friend WithEvents Label54 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents Label50 As System.Windows.Forms.Label
+    Friend WithEvents tbLAST_D_LOAD_GTD As System.Windows.Forms.TextBox
+    Friend WithEvents lbPR_N_RAZDEL_VBK As System.Windows.Forms.Label
+    Friend WithEvents tbPR_N_RAZDEL_VBK As System.Windows.Forms.TextBox
+    Friend WithEvents Label53 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents tbSPR_ID_SELNEZO As System.Windows.Forms.TextBox
+    Friend WithEvents tbNPP_SELNEZO As System.Windows.Forms.TextBox
+    Friend WithEvents LbForFocus As System.Windows.Forms.Label
+    Friend WithEvents TabNotVisible As System.Windows.Forms.TabPage
+    Friend WithEvents GBoxKONTR_SROK As System.Windows.Forms.GroupBox
+    Friend WithEvents gbSELNEZO As System.Windows.Forms.GroupBox
+    Friend WithEvents GBoxPS_DR As System.Windows.Forms.GroupBox
+    Friend WithEvents GBoxOsnov As System.Windows.Forms.GroupBox
+    Friend WithEvents TabUpolnom As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents cmbFIOUpolnomR2 As System.Windows.Forms.ComboBox
+    Friend WithEvents tbDOLUpolnomR2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents tbDOLUpolnomR1 As System.Windows.Forms.TextBox
+    Friend WithEvents cmbFIOUpolnomR1 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents tbDOLUpolnomB As System.Windows.Forms.TextBox
+    Friend WithEvents cmbFIOUpolnomB As System.Windows.Forms.ComboBox
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,50 @@
+Partial Class FrmSPR_CONFIRMD_138I
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tbD_IZM_FOR_KOR As System.Windows.Forms.TextBox
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents tbD_ACCEPT As System.Windows.Forms.TextBox
+    Friend WithEvents ToolTipKODD As System.Windows.Forms.ToolTip
+    Friend WithEvents btnSelect As System.Windows.Forms.Button
+    Friend WithEvents tbSUMP_OZHID As System.Windows.Forms.TextBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents tbSUMK_OZHID As System.Windows.Forms.TextBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents chkPR_NOT_SALDO As System.Windows.Forms.CheckBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents tbPRIM_VBK_GR12 As System.Windows.Forms.TextBox
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents chkKOR_GTD As System.Windows.Forms.CheckBox
+    Friend WithEvents btnPrimShow As System.Windows.Forms.Button
+    Friend WithEvents gbLoad As System.Windows.Forms.GroupBox
+    Friend WithEvents tbD_LOAD As System.Windows.Forms.TextBox
+    Friend WithEvents txtD_LOAD As System.Windows.Forms.Label
+    Friend WithEvents txtD_AUTHORISE As System.Windows.Forms.Label
+    Friend WithEvents tbD_AUTHORISE As System.Windows.Forms.TextBox
+    Friend WithEvents chkPR_911 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents chkPR_134 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents btnShowGTD As System.Windows.Forms.Button
+    Friend WithEvents Label45 As System.Windows.Forms.Label
+    Friend WithEvents gb168T As System.Windows.Forms.GroupBox
+    Friend WithEvents tbD_TAX As System.Windows.Forms.TextBox
+    Friend WithEvents Label44 As System.Windows.Forms.Label
+    Friend WithEvents tbD_PRED_TAX As System.Windows.Forms.TextBox
+    Friend WithEvents Label43 As System.Windows.Forms.Label
+    Friend WithEvents tbKONTR_SROK_168T As System.Windows.Forms.TextBox
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents tbD_VVOZ_TOV As System.Windows.Forms.TextBox
+    Friend WithEvents lbD_VVOZ_TOV As System.Windows.Forms.Label
+    Friend WithEvents tbD_PRED_STAT As System.Windows.Forms.TextBox
+    Friend WithEvents LbForFocus2 As System.Windows.Forms.Label
+    Friend WithEvents btnVEKSEL_Info As System.Windows.Forms.Button
+    Friend WithEvents chkPR_PDT As System.Windows.Forms.CheckBox
+    Friend WithEvents Label59 As System.Windows.Forms.Label
+    Friend WithEvents chkPR_PERERAB As System.Windows.Forms.CheckBox
+    Friend WithEvents Label63 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label46 As System.Windows.Forms.Label
+    Friend WithEvents Label80 As System.Windows.Forms.Label
+End Class

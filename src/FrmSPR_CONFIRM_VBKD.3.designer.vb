@@ -1,0 +1,54 @@
+Partial Class FrmSPR_CONFIRM_VBKD
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnExit As System.Windows.Forms.Button
+    Friend WithEvents ToolTipKODD As System.Windows.Forms.ToolTip
+    Friend WithEvents chkPR_NOT_CALC As System.Windows.Forms.CheckBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents tbSUMP_OZHID As System.Windows.Forms.TextBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents tbSUMK_OZHID As System.Windows.Forms.TextBox
+    Friend WithEvents TabSPR_CONFIRM As System.Windows.Forms.TabControl
+    Friend WithEvents TabNotVisible As System.Windows.Forms.TabPage
+    Friend WithEvents TabOSNOV As System.Windows.Forms.TabPage
+    Friend WithEvents TabDopInfo As System.Windows.Forms.TabPage
+    Friend WithEvents grpFTS_INF As System.Windows.Forms.GroupBox
+    Friend WithEvents btnPrimShow As System.Windows.Forms.Button
+    Friend WithEvents tbPRIM_VBK_GR12 As System.Windows.Forms.TextBox
+    Friend WithEvents Label46 As System.Windows.Forms.Label
+    Friend WithEvents tbLAST_D_LOAD_GTD As System.Windows.Forms.TextBox
+    Friend WithEvents lbPR_N_RAZDEL_VBK As System.Windows.Forms.Label
+    Friend WithEvents tbPR_N_RAZDEL_VBK As System.Windows.Forms.TextBox
+    Friend WithEvents Label49 As System.Windows.Forms.Label
+    Friend WithEvents chkPR_NOT_SALDO As System.Windows.Forms.CheckBox
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents chkPR_134 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label45 As System.Windows.Forms.Label
+    Friend WithEvents chkPR_911 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label48 As System.Windows.Forms.Label
+    Friend WithEvents btnShowGTD As System.Windows.Forms.Button
+    Friend WithEvents tbN_KOR As System.Windows.Forms.TextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents cmbPRIZ_138 As System.Windows.Forms.ComboBox
+    Friend WithEvents chkPR_NEVOZVR As System.Windows.Forms.CheckBox
+    Friend WithEvents chkPR_PROC_PLAT As System.Windows.Forms.CheckBox
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents tbPR1_DU As System.Windows.Forms.TextBox
+    Friend WithEvents tbPR_DU As System.Windows.Forms.TextBox
+    Friend WithEvents Label69 As System.Windows.Forms.Label
+    Friend WithEvents Label68 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents tbVEKSEL As System.Windows.Forms.TextBox
+    Friend WithEvents btnVEKSEL_Info As System.Windows.Forms.Button
+    Friend WithEvents tbPRIM_VBK_Full As System.Windows.Forms.TextBox
+    Friend WithEvents Label65 As System.Windows.Forms.Label
+    Private WithEvents btnPR_NOT_SALDO_Info As System.Windows.Forms.PictureBox
+    Private WithEvents btnPR_NOT_CALC_Info As System.Windows.Forms.PictureBox
+    Private WithEvents btnPRIM_VBK_Info As System.Windows.Forms.PictureBox
+    Friend WithEvents GroupBox1 As GroupBox
+    Friend WithEvents tbPR_265FZ As TextBox
+    Friend WithEvents tbSUM2_N_265FZ As TextBox
+    Friend WithEvents tbSUM2_265FZ As TextBox
+End Class

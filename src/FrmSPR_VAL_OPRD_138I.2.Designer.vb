@@ -1,0 +1,52 @@
+Partial Class FrmSPR_VAL_OPRD_138I
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tbD_UVED As System.Windows.Forms.TextBox
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents cmbKODS_IN_BANK As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbNameCountry_IN_BANK As System.Windows.Forms.ComboBox
+    Friend WithEvents tbD_IZM_FOR_KOR As System.Windows.Forms.TextBox
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents tbD_SPR_DR_BANK As System.Windows.Forms.TextBox
+    Friend WithEvents tbD_OZHID As System.Windows.Forms.TextBox
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents tbD_DOG As System.Windows.Forms.TextBox
+    Friend WithEvents tbN_DOG As System.Windows.Forms.TextBox
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents BtnClrSchet As System.Windows.Forms.Button
+    Friend WithEvents tbKODOP As System.Windows.Forms.TextBox
+    Friend WithEvents btnFindPS As System.Windows.Forms.Button
+    Friend WithEvents BtnClrPS As System.Windows.Forms.Button
+    Friend WithEvents chkPRIZ_BCARD As System.Windows.Forms.CheckBox
+    Friend WithEvents Label78 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents tbN_KOR As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox11 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label80 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents tbD_AVANS As System.Windows.Forms.TextBox
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents TabSPR_VAL_OPR As System.Windows.Forms.TabControl
+    Friend WithEvents TabNotVisible As System.Windows.Forms.TabPage
+    Friend WithEvents TabOSNOV As System.Windows.Forms.TabPage
+    Friend WithEvents TextBox7 As System.Windows.Forms.TextBox
+    Friend WithEvents TabDopInfo As System.Windows.Forms.TabPage
+    Friend WithEvents gbLoad As System.Windows.Forms.GroupBox
+    Friend WithEvents tbU_ISB_ID As System.Windows.Forms.TextBox
+    Friend WithEvents txtU_ISB_ID As System.Windows.Forms.Label
+    Friend WithEvents tbD_LOAD As System.Windows.Forms.TextBox
+    Friend WithEvents txtD_LOAD As System.Windows.Forms.Label
+    Friend WithEvents txtD_AUTHORISE As System.Windows.Forms.Label
+    Friend WithEvents tbD_AUTHORISE As System.Windows.Forms.TextBox
+    Friend WithEvents gbSELNEZO As System.Windows.Forms.GroupBox
+    Friend WithEvents Label52 As System.Windows.Forms.Label
+    Friend WithEvents Label53 As System.Windows.Forms.Label
+    Friend WithEvents TabUpolnom As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents cmbFIOUpolnomR2 As System.Windows.Forms.ComboBox
+    Friend WithEvents tbDOLUpolnomR2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label68 As System.Windows.Forms.Label
+    Friend WithEvents Label69 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+End Class

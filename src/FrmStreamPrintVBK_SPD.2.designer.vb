@@ -1,0 +1,50 @@
+Partial Class FrmStreamPrintVBK_SPD
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents gbConditions As System.Windows.Forms.GroupBox
+    Friend WithEvents cmbResidents As System.Windows.Forms.ComboBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents btnFindResident As System.Windows.Forms.Button
+    Friend WithEvents gbPrint As System.Windows.Forms.GroupBox
+    Friend WithEvents lbCopies As System.Windows.Forms.Label
+    Friend WithEvents nudCopies As System.Windows.Forms.NumericUpDown
+    Friend WithEvents chkCreateDirectory As System.Windows.Forms.CheckBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents tbPathToFile As System.Windows.Forms.TextBox
+    Friend WithEvents BtnFolderBrowser As System.Windows.Forms.Button
+    Friend WithEvents ChkPrintToFile As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkPrintToPrinter As System.Windows.Forms.CheckBox
+    Friend WithEvents gbSPR_GRID As System.Windows.Forms.GroupBox
+    Friend WithEvents gridDOC As BCCAS.Data.GridView
+    Friend WithEvents ProgressBar1 As System.Windows.Forms.ProgressBar
+    Friend WithEvents btnPrint As System.Windows.Forms.Button
+    Friend WithEvents btnExit As System.Windows.Forms.Button
+    Friend WithEvents BtnClear As System.Windows.Forms.Button
+    Friend WithEvents BtnFilter As System.Windows.Forms.Button
+    Friend WithEvents btnFindG As System.Windows.Forms.Button
+    Friend WithEvents cmbGroups As System.Windows.Forms.ComboBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents tbD_PS_MOD_END As System.Windows.Forms.TextBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents tbD_PS_MOD_BEG As System.Windows.Forms.TextBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents tbD_OFORM_PEREVOD_END As System.Windows.Forms.TextBox
+    Friend WithEvents tbD_OFORM_PEREVOD_BEG As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents tbD_CLOSE_END As System.Windows.Forms.TextBox
+    Friend WithEvents tbD_CLOSE_BEG As System.Windows.Forms.TextBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents tbD_ACCEPT_SPD_END As System.Windows.Forms.TextBox
+    Friend WithEvents tbD_ACCEPT_SPD_BEG As System.Windows.Forms.TextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents tbD_ACCEPT_SVO_END As System.Windows.Forms.TextBox
+    Friend WithEvents tbD_ACCEPT_SVO_BEG As System.Windows.Forms.TextBox
+End Class

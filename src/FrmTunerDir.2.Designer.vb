@@ -1,0 +1,4 @@
+Partial Class FrmTunerDir
+    Inherits System.Windows.Forms.Form
+
+End Class

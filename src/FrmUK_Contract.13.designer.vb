@@ -1,0 +1,57 @@
+Partial Class FrmUK_Contract
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents mnuOtherBank As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents tbDATE_DOC_PRED As System.Windows.Forms.TextBox
+    Friend WithEvents cmbTYPE_DOC_PRED As System.Windows.Forms.ComboBox
+    Friend WithEvents tbPRIM_REC_SEND As System.Windows.Forms.TextBox
+    Friend WithEvents Label63 As System.Windows.Forms.Label
+    Friend WithEvents tbD_REC_SEND As System.Windows.Forms.TextBox
+    Friend WithEvents Label45 As System.Windows.Forms.Label
+    Friend WithEvents btn4512Rec As System.Windows.Forms.Button
+    Friend WithEvents btn4512Clear As System.Windows.Forms.Button
+    Friend WithEvents gbES As System.Windows.Forms.GroupBox
+    Friend WithEvents gridES As BCCAS.Data.GridView
+    Friend WithEvents tabDailyTransfer_ECopy As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents gridEC As BCCAS.Data.GridView
+    Friend WithEvents cntMnuGrid As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnuSum As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRemoveAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnSumOplata As System.Windows.Forms.Button
+    Friend WithEvents btnDelAllOplata As System.Windows.Forms.Button
+    Friend WithEvents mnuAdd As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuEdit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRemove As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuAddOtherBank As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnDelAllPD As System.Windows.Forms.Button
+    Friend WithEvents btnSumPD As System.Windows.Forms.Button
+    Friend WithEvents btnDelAll_PD_Dop As System.Windows.Forms.Button
+    Friend WithEvents btnSumPD_Dop As System.Windows.Forms.Button
+    Friend WithEvents tbD_CLOSE_DR As System.Windows.Forms.TextBox
+    Friend WithEvents Label47 As System.Windows.Forms.Label
+    Friend WithEvents cntMnuSum As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnuSum_VALP As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSum_VALK As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSepSumOzhid As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuSumOzhid_VALP As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSumOzhid_VALK As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tbDOLUpolnomR1 As System.Windows.Forms.TextBox
+    Friend WithEvents tbDOLUpolnomB As System.Windows.Forms.TextBox
+    Friend WithEvents DATE_F As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents ARJFILENAME As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents PR_KVITOK_NAME As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents STATUS_CHECK_DESCR As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents ND As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents FILE_ID As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents NPP_ID As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents GridViewTextBoxColumn3 As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents GridViewTextBoxColumn4 As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents GridViewTextBoxColumn5 As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents GridViewTextBoxColumn6 As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents GridViewTextBoxColumn7 As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents GridViewTextBoxColumn8 As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents GridViewTextBoxColumn11 As BCCAS.Data.GridViewTextBoxColumn
+End Class

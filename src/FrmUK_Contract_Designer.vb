@@ -1,0 +1,4 @@
+Partial Class FrmUK_Contract
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,52 @@
+Partial Class FrmUK_Credit
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label71 As System.Windows.Forms.Label
+    Friend WithEvents Label72 As System.Windows.Forms.Label
+    Friend WithEvents tbD_LOAD As System.Windows.Forms.TextBox
+    Friend WithEvents tbD_AUTHORISE As System.Windows.Forms.TextBox
+    Friend WithEvents LbForFocus_7 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents tbD_PRED_PROJECT_DOG As System.Windows.Forms.TextBox
+    Friend WithEvents Label57 As System.Windows.Forms.Label
+    Friend WithEvents tbD_PRED_SIGNED_DOG As System.Windows.Forms.TextBox
+    Friend WithEvents Label69 As System.Windows.Forms.Label
+    Friend WithEvents gridPartners As BCCAS.Data.GridView
+    Friend WithEvents btnEditPereof As System.Windows.Forms.Button
+    Friend WithEvents btnRemovePereof As System.Windows.Forms.Button
+    Friend WithEvents btnAddPereof As System.Windows.Forms.Button
+    Friend WithEvents gridPereof As BCCAS.Data.GridView
+    Friend WithEvents btnEditPerevod As System.Windows.Forms.Button
+    Friend WithEvents btnDownPerevod As System.Windows.Forms.Button
+    Friend WithEvents btnUpPerevod As System.Windows.Forms.Button
+    Friend WithEvents btnRemovePerevod As System.Windows.Forms.Button
+    Friend WithEvents btnAddPerevod As System.Windows.Forms.Button
+    Friend WithEvents gridPerevod As BCCAS.Data.GridView
+    Friend WithEvents btnSave As System.Windows.Forms.Button
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents btnAuthor As System.Windows.Forms.Button
+    Friend WithEvents tabDailyTransfer As System.Windows.Forms.TabPage
+    Friend WithEvents gbUK As System.Windows.Forms.GroupBox
+    Friend WithEvents btnFillNAMEB_OFORM As System.Windows.Forms.Button
+    Friend WithEvents tbNAMEB_OFORM As System.Windows.Forms.TextBox
+    Friend WithEvents tbD_PRED As System.Windows.Forms.TextBox
+    Friend WithEvents Label54 As System.Windows.Forms.Label
+    Friend WithEvents tabRI_8_1_2 As System.Windows.Forms.TabPage
+    Friend WithEvents tabRI_8_5 As System.Windows.Forms.TabPage
+    Friend WithEvents btnFillResidentDetails As System.Windows.Forms.Button
+    Friend WithEvents gridOplata As BCCAS.Data.GridView
+    Friend WithEvents btnEditOplata As System.Windows.Forms.Button
+    Friend WithEvents btnRemoveOplata As System.Windows.Forms.Button
+    Friend WithEvents btnAddOplata As System.Windows.Forms.Button
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents gridPD As BCCAS.Data.GridView
+    Friend WithEvents btnEditPD As System.Windows.Forms.Button
+    Friend WithEvents btnRemovePD As System.Windows.Forms.Button
+    Friend WithEvents btnAddPD As System.Windows.Forms.Button
+    Friend WithEvents tabRI_7_1_2 As System.Windows.Forms.TabPage
+    Friend WithEvents tabTranche As System.Windows.Forms.TabPage
+    Friend WithEvents tabRI_8_3_4 As System.Windows.Forms.TabPage
+    Friend WithEvents gridZadol As BCCAS.Data.GridView
+    Friend WithEvents GridViewTextBoxColumn2 As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents GridViewTextBoxColumn9 As BCCAS.Data.GridViewTextBoxColumn
+End Class

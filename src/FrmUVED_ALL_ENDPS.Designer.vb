@@ -1,0 +1,57 @@
+Partial Class FrmUVED_ALL_ENDPS
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolTip_Comm As System.Windows.Forms.ToolTip
+    Friend WithEvents LbCount As System.Windows.Forms.Label
+    Friend WithEvents FolderBrowserDialog1 As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents BtnFolderBrowser As System.Windows.Forms.Button
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents TxtDOLGNOST As System.Windows.Forms.TextBox
+    Friend WithEvents txtTELEFON As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents TxtFilePath As System.Windows.Forms.TextBox
+    Friend WithEvents TxtFIO As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents cmbResidents As System.Windows.Forms.ComboBox
+    Friend WithEvents btnFindResident As System.Windows.Forms.Button
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents btnClear As System.Windows.Forms.Button
+    Friend WithEvents btnSelect As System.Windows.Forms.Button
+    Friend WithEvents GbUslOtbora As System.Windows.Forms.GroupBox
+    Friend WithEvents btnPreview As System.Windows.Forms.Button
+    Friend WithEvents GBTypeDoing As System.Windows.Forms.GroupBox
+    Friend WithEvents chkboxToPrint As System.Windows.Forms.CheckBox
+    Friend WithEvents chkboxToFile As System.Windows.Forms.CheckBox
+    Friend WithEvents chkboxToLog As System.Windows.Forms.CheckBox
+    Friend WithEvents TxtDATE_MAKE As System.Windows.Forms.TextBox
+    Friend WithEvents GbContent As System.Windows.Forms.GroupBox
+    Friend WithEvents GbTuner As System.Windows.Forms.GroupBox
+    Friend WithEvents btnMake As System.Windows.Forms.Button
+    Friend WithEvents btnTunerTemplate As System.Windows.Forms.Button
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents TxtTemplatePath As System.Windows.Forms.TextBox
+    Friend WithEvents BtnFolderTemplateBrowser As System.Windows.Forms.Button
+    Friend WithEvents ProgressBar1 As System.Windows.Forms.ProgressBar
+    Friend WithEvents LbNAMER As System.Windows.Forms.Label
+    Friend WithEvents btnRestoreTemplate As System.Windows.Forms.Button
+    Friend WithEvents btnTunerFileName As System.Windows.Forms.Button
+    Friend WithEvents btnShowJournal As System.Windows.Forms.Button
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents cmbKodContract As System.Windows.Forms.ComboBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents txtD_END_BEG As System.Windows.Forms.TextBox
+    Friend WithEvents txtD_END_END_PO As System.Windows.Forms.TextBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents CmbStatusUved As ComboBox
+    Friend WithEvents btnTunerRekvResident As Button
+    Friend WithEvents GroupBox3 As GroupBox
+    Friend WithEvents txtD_CALC As TextBox
+    Friend WithEvents rbtnAll As RadioButton
+    Friend WithEvents rbtnMinus As RadioButton
+    Friend WithEvents rbtnPlus As RadioButton
+    Friend WithEvents rbtnNull As RadioButton
+    Friend WithEvents Label3_1 As Label
+    Friend WithEvents rbtnNotNull As RadioButton
+End Class

@@ -1,0 +1,640 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class FrmUVED_ENDPS_LOG
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    Private components As System.ComponentModel.IContainer
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle4 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle5 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle6 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle7 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle8 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle9 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle10 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle11 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle12 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle13 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle14 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle15 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle16 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle17 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle18 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FrmUVED_ENDPS_LOG))
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.btnMonth_DATE_MAKE_PO = New System.Windows.Forms.Button()
+        Me.btnMonth_DATE_MAKE_C = New System.Windows.Forms.Button()
+        Me.cmbTypeDoing = New System.Windows.Forms.ComboBox()
+        Me.Label8 = New System.Windows.Forms.Label()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.btnFindResident = New System.Windows.Forms.Button()
+        Me.cmbResidents = New System.Windows.Forms.ComboBox()
+        Me.Label6 = New System.Windows.Forms.Label()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.cmbUSER = New System.Windows.Forms.ComboBox()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.tbDATE_MAKE_PO = New System.Windows.Forms.TextBox()
+        Me.Label10 = New System.Windows.Forms.Label()
+        Me.tbDATE_MAKE_C = New System.Windows.Forms.TextBox()
+        Me.BtnFilter = New System.Windows.Forms.Button()
+        Me.BtnClearAll = New System.Windows.Forms.Button()
+        Me.BtnDel = New System.Windows.Forms.Button()
+        Me.BtnExit = New System.Windows.Forms.Button()
+        Me.BtnDelAll = New System.Windows.Forms.Button()
+        Me.BtnClear = New System.Windows.Forms.Button()
+        Me.LbCount = New System.Windows.Forms.Label()
+        Me.LbNAMER = New System.Windows.Forms.Label()
+        Me.GridDoc = New BCCAS.Data.GridView()
+        Me.RESIDENT_ID = New BCCAS.Data.GridViewTextBoxColumn()
+        Me.PS_ID = New BCCAS.Data.GridViewTextBoxColumn()
+        Me.UVED_ID = New BCCAS.Data.GridViewTextBoxColumn()
+        Me.DATE_MAKE = New BCCAS.Data.GridViewTextBoxColumn()
+        Me.TYPE_DOING = New BCCAS.Data.GridViewTextBoxColumn()
+        Me.N_PS = New BCCAS.Data.GridViewTextBoxColumn()
+        Me.D_PS = New BCCAS.Data.GridViewTextBoxColumn()
+        Me.KVALK = New BCCAS.Data.GridViewTextBoxColumn()
+        Me.SUMK = New BCCAS.Data.GridViewTextBoxColumn()
+        Me.D_END = New BCCAS.Data.GridViewTextBoxColumn()
+        Me.D_CLOSE = New BCCAS.Data.GridViewTextBoxColumn()
+        Me.NAMER = New BCCAS.Data.GridViewTextBoxColumn()
+        Me.UID_NAME = New BCCAS.Data.GridViewTextBoxColumn()
+        Me.FILE_NAME = New BCCAS.Data.GridViewTextBoxColumn()
+        Me.GroupBox1.SuspendLayout()
+        CType(Me.GridDoc, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'GroupBox1
+        '
+        Me.GroupBox1.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right
+        Me.GroupBox1.Controls.Add(Me.Label3)
+        Me.GroupBox1.Controls.Add(Me.btnMonth_DATE_MAKE_PO)
+        Me.GroupBox1.Controls.Add(Me.btnMonth_DATE_MAKE_C)
+        Me.GroupBox1.Controls.Add(Me.cmbTypeDoing)
+        Me.GroupBox1.Controls.Add(Me.Label8)
+        Me.GroupBox1.Controls.Add(Me.Label1)
+        Me.GroupBox1.Controls.Add(Me.btnFindResident)
+        Me.GroupBox1.Controls.Add(Me.cmbResidents)
+        Me.GroupBox1.Controls.Add(Me.Label6)
+        Me.GroupBox1.Controls.Add(Me.Label5)
+        Me.GroupBox1.Controls.Add(Me.cmbUSER)
+        Me.GroupBox1.Controls.Add(Me.Label2)
+        Me.GroupBox1.Controls.Add(Me.tbDATE_MAKE_PO)
+        Me.GroupBox1.Controls.Add(Me.Label10)
+        Me.GroupBox1.Controls.Add(Me.tbDATE_MAKE_C)
+        Me.GroupBox1.Controls.Add(Me.BtnFilter)
+        Me.GroupBox1.Controls.Add(Me.BtnClearAll)
+        Me.GroupBox1.ForeColor = System.Drawing.Color.FromArgb(0, 102, 204)
+        Me.GroupBox1.Location = New System.Drawing.Point(8, 8)
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.Size = New System.Drawing.Size(640, 152)
+        Me.GroupBox1.TabIndex = 0
+        Me.GroupBox1.TabStop = False
+        Me.GroupBox1.Text = "Условия отбора информации "
+        '
+        'Label3
+        '
+        Me.Label3.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label3.Location = New System.Drawing.Point(401, 40)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(30, 20)
+        Me.Label3.TabIndex = 135
+        Me.Label3.Text = " по"
+        Me.Label3.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'btnMonth_DATE_MAKE_PO
+        '
+        Me.btnMonth_DATE_MAKE_PO.Image = My.Resources.Resources.img_Calendar_16x16
+        Me.btnMonth_DATE_MAKE_PO.Location = New System.Drawing.Point(608, 39)
+        Me.btnMonth_DATE_MAKE_PO.Name = "btnMonth_DATE_MAKE_PO"
+        Me.btnMonth_DATE_MAKE_PO.Size = New System.Drawing.Size(26, 22)
+        Me.btnMonth_DATE_MAKE_PO.TabIndex = 134
+        Me.btnMonth_DATE_MAKE_PO.TabStop = False
+        '
+        'btnMonth_DATE_MAKE_C
+        '
+        Me.btnMonth_DATE_MAKE_C.Image = My.Resources.Resources.img_Calendar_16x16
+        Me.btnMonth_DATE_MAKE_C.Location = New System.Drawing.Point(372, 39)
+        Me.btnMonth_DATE_MAKE_C.Name = "btnMonth_DATE_MAKE_C"
+        Me.btnMonth_DATE_MAKE_C.Size = New System.Drawing.Size(26, 22)
+        Me.btnMonth_DATE_MAKE_C.TabIndex = 133
+        Me.btnMonth_DATE_MAKE_C.TabStop = False
+        '
+        'cmbTypeDoing
+        '
+        Me.cmbTypeDoing.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right
+        Me.cmbTypeDoing.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbTypeDoing.Location = New System.Drawing.Point(432, 90)
+        Me.cmbTypeDoing.MaxLength = 30
+        Me.cmbTypeDoing.Name = "cmbTypeDoing"
+        Me.cmbTypeDoing.Size = New System.Drawing.Size(170, 21)
+        Me.cmbTypeDoing.TabIndex = 5
+        '
+        'Label8
+        '
+        Me.Label8.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label8.Location = New System.Drawing.Point(214, 43)
+        Me.Label8.Name = "Label8"
+        Me.Label8.Size = New System.Drawing.Size(16, 20)
+        Me.Label8.TabIndex = 27
+        Me.Label8.Text = "c"
+        '
+        'Label1
+        '
+        Me.Label1.BackColor = System.Drawing.Color.Silver
+        Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label1.Location = New System.Drawing.Point(8, 40)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(200, 20)
+        Me.Label1.TabIndex = 26
+        Me.Label1.Text = "Дата формирования письма"
+        Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'btnFindResident
+        '
+        Me.btnFindResident.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right
+        Me.btnFindResident.Image = My.Resources.Resources.img_Find_16x16
+        Me.btnFindResident.Location = New System.Drawing.Point(608, 14)
+        Me.btnFindResident.Name = "btnFindResident"
+        Me.btnFindResident.Size = New System.Drawing.Size(26, 23)
+        Me.btnFindResident.TabIndex = 25
+        Me.btnFindResident.TabStop = False
+        '
+        'cmbResidents
+        '
+        Me.cmbResidents.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right
+        Me.cmbResidents.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbResidents.Location = New System.Drawing.Point(216, 15)
+        Me.cmbResidents.Name = "cmbResidents"
+        Me.cmbResidents.Size = New System.Drawing.Size(386, 21)
+        Me.cmbResidents.TabIndex = 1
+        '
+        'Label6
+        '
+        Me.Label6.BackColor = System.Drawing.Color.Silver
+        Me.Label6.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label6.Location = New System.Drawing.Point(8, 15)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Size = New System.Drawing.Size(200, 20)
+        Me.Label6.TabIndex = 23
+        Me.Label6.Text = "Клиент Банка"
+        Me.Label6.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'Label5
+        '
+        Me.Label5.BackColor = System.Drawing.Color.Silver
+        Me.Label5.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label5.Location = New System.Drawing.Point(8, 90)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(416, 21)
+        Me.Label5.TabIndex = 21
+        Me.Label5.Text = "Действия, выполняемые при формировании письма"
+        Me.Label5.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'cmbUSER
+        '
+        Me.cmbUSER.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right
+        Me.cmbUSER.Location = New System.Drawing.Point(216, 65)
+        Me.cmbUSER.MaxLength = 30
+        Me.cmbUSER.Name = "cmbUSER"
+        Me.cmbUSER.Size = New System.Drawing.Size(386, 21)
+        Me.cmbUSER.TabIndex = 4
+        '
+        'Label2
+        '
+        Me.Label2.BackColor = System.Drawing.Color.Silver
+        Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label2.Location = New System.Drawing.Point(8, 65)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(200, 20)
+        Me.Label2.TabIndex = 18
+        Me.Label2.Text = "Пользователь"
+        Me.Label2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'tbDATE_MAKE_PO
+        '
+        Me.tbDATE_MAKE_PO.Location = New System.Drawing.Point(432, 40)
+        Me.tbDATE_MAKE_PO.MaxLength = 10
+        Me.tbDATE_MAKE_PO.Name = "tbDATE_MAKE_PO"
+        Me.tbDATE_MAKE_PO.Size = New System.Drawing.Size(170, 20)
+        Me.tbDATE_MAKE_PO.TabIndex = 3
+        '
+        'Label10
+        '
+        Me.Label10.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label10.Location = New System.Drawing.Point(408, 40)
+        Me.Label10.Name = "Label10"
+        Me.Label10.Size = New System.Drawing.Size(24, 20)
+        Me.Label10.TabIndex = 16
+        Me.Label10.Text = " по"
+        '
+        'tbDATE_MAKE_C
+        '
+        Me.tbDATE_MAKE_C.Location = New System.Drawing.Point(232, 40)
+        Me.tbDATE_MAKE_C.MaxLength = 10
+        Me.tbDATE_MAKE_C.Name = "tbDATE_MAKE_C"
+        Me.tbDATE_MAKE_C.Size = New System.Drawing.Size(134, 20)
+        Me.tbDATE_MAKE_C.TabIndex = 2
+        '
+        'BtnFilter
+        '
+        Me.BtnFilter.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right
+        Me.BtnFilter.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(204, Byte))
+        Me.BtnFilter.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.BtnFilter.Location = New System.Drawing.Point(474, 120)
+        Me.BtnFilter.Name = "BtnFilter"
+        Me.BtnFilter.Size = New System.Drawing.Size(160, 23)
+        Me.BtnFilter.TabIndex = 7
+        Me.BtnFilter.Text = "Применить условия отбора"
+        '
+        'BtnClearAll
+        '
+        Me.BtnClearAll.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(204, Byte))
+        Me.BtnClearAll.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.BtnClearAll.Location = New System.Drawing.Point(7, 120)
+        Me.BtnClearAll.Name = "BtnClearAll"
+        Me.BtnClearAll.Size = New System.Drawing.Size(160, 23)
+        Me.BtnClearAll.TabIndex = 6
+        Me.BtnClearAll.Text = "Очистить условия отбора"
+        '
+        'BtnDel
+        '
+        Me.BtnDel.Anchor = System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left
+        Me.BtnDel.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(204, Byte))
+        Me.BtnDel.Location = New System.Drawing.Point(8, 391)
+        Me.BtnDel.Name = "BtnDel"
+        Me.BtnDel.Size = New System.Drawing.Size(160, 23)
+        Me.BtnDel.TabIndex = 13
+        Me.BtnDel.Text = "Удалить текущую строку"
+        '
+        'BtnExit
+        '
+        Me.BtnExit.Anchor = System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right
+        Me.BtnExit.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.BtnExit.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(204, Byte))
+        Me.BtnExit.Location = New System.Drawing.Point(482, 391)
+        Me.BtnExit.Name = "BtnExit"
+        Me.BtnExit.Size = New System.Drawing.Size(160, 23)
+        Me.BtnExit.TabIndex = 16
+        Me.BtnExit.Text = "Закрыть"
+        '
+        'BtnDelAll
+        '
+        Me.BtnDelAll.Anchor = System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left
+        Me.BtnDelAll.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(204, Byte))
+        Me.BtnDelAll.Location = New System.Drawing.Point(174, 391)
+        Me.BtnDelAll.Name = "BtnDelAll"
+        Me.BtnDelAll.Size = New System.Drawing.Size(160, 23)
+        Me.BtnDelAll.TabIndex = 14
+        Me.BtnDelAll.Text = "Удалить все строки"
+        '
+        'BtnClear
+        '
+        Me.BtnClear.Location = New System.Drawing.Point(304, 1000)
+        Me.BtnClear.Name = "BtnClear"
+        Me.BtnClear.Size = New System.Drawing.Size(120, 23)
+        Me.BtnClear.TabIndex = 0
+        Me.BtnClear.Text = "Очистить"
+        '
+        'LbCount
+        '
+        Me.LbCount.Anchor = System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left
+        Me.LbCount.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.LbCount.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.0!)
+        Me.LbCount.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.LbCount.Location = New System.Drawing.Point(8, 366)
+        Me.LbCount.Name = "LbCount"
+        Me.LbCount.Size = New System.Drawing.Size(66, 16)
+        Me.LbCount.TabIndex = 31
+        Me.LbCount.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'LbNAMER
+        '
+        Me.LbNAMER.Anchor = System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right
+        Me.LbNAMER.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.LbNAMER.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(204, Byte))
+        Me.LbNAMER.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.LbNAMER.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.LbNAMER.Location = New System.Drawing.Point(74, 366)
+        Me.LbNAMER.Name = "LbNAMER"
+        Me.LbNAMER.Size = New System.Drawing.Size(574, 16)
+        Me.LbNAMER.TabIndex = 32
+        Me.LbNAMER.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'GridDoc
+        '
+        Me.GridDoc.AllowUserToAddRows = False
+        Me.GridDoc.AllowUserToDeleteRows = False
+        Me.GridDoc.AllowUserToOrderColumns = True
+        Me.GridDoc.AllowUserToResizeRows = False
+        DataGridViewCellStyle1.BackColor = System.Drawing.Color.LightGray
+        Me.GridDoc.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle1
+        Me.GridDoc.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right
+        Me.GridDoc.BackgroundColor = System.Drawing.Color.FromArgb(171, 171, 171)
+        Me.GridDoc.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.GridDoc.CellBorderStyle = System.Windows.Forms.DataGridViewCellBorderStyle.SingleVertical
+        DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle2.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
+        DataGridViewCellStyle2.ForeColor = System.Drawing.SystemColors.WindowText
+        DataGridViewCellStyle2.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle2.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle2.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.GridDoc.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle2
+        Me.GridDoc.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.GridDoc.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.RESIDENT_ID, Me.PS_ID, Me.UVED_ID, Me.DATE_MAKE, Me.TYPE_DOING, Me.N_PS, Me.D_PS, Me.KVALK, Me.SUMK, Me.D_END, Me.D_CLOSE, Me.NAMER, Me.UID_NAME, Me.FILE_NAME})
+        DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle3.BackColor = System.Drawing.SystemColors.Window
+        DataGridViewCellStyle3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(204, Byte))
+        DataGridViewCellStyle3.ForeColor = System.Drawing.Color.FromArgb(0, 102, 204)
+        DataGridViewCellStyle3.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle3.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle3.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.GridDoc.DefaultCellStyle = DataGridViewCellStyle3
+        Me.GridDoc.Legend = Nothing
+        Me.GridDoc.Location = New System.Drawing.Point(8, 166)
+        Me.GridDoc.Name = "GridDoc"
+        Me.GridDoc.ReadOnly = True
+        Me.GridDoc.RowHeadersVisible = False
+        Me.GridDoc.RowHeadersWidth = 45
+        Me.GridDoc.RowHeadersWidthSizeMode = System.Windows.Forms.DataGridViewRowHeadersWidthSizeMode.DisableResizing
+        DataGridViewCellStyle4.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.GridDoc.RowsDefaultCellStyle = DataGridViewCellStyle4
+        Me.GridDoc.RowTemplate.Height = 19
+        Me.GridDoc.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.GridDoc.Size = New System.Drawing.Size(640, 197)
+        Me.GridDoc.TabIndex = 36
+        Me.GridDoc.TabStop = False
+        '
+        'RESIDENT_ID
+        '
+        Me.RESIDENT_ID.AllowUserToSee = False
+        Me.RESIDENT_ID.ContentAligment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        Me.RESIDENT_ID.ContentSpaceChar = Global.Microsoft.VisualBasic.ChrW(0)
+        Me.RESIDENT_ID.DataPropertyName = "RESIDENT_ID"
+        DataGridViewCellStyle5.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        Me.RESIDENT_ID.DefaultCellStyle = DataGridViewCellStyle5
+        Me.RESIDENT_ID.HeaderText = "RESIDENT_ID"
+        Me.RESIDENT_ID.IsPrimaryKey = True
+        Me.RESIDENT_ID.Name = "RESIDENT_ID"
+        Me.RESIDENT_ID.ReadOnly = True
+        Me.RESIDENT_ID.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.RESIDENT_ID.Visible = False
+        '
+        'PS_ID
+        '
+        Me.PS_ID.AllowUserToSee = False
+        Me.PS_ID.ContentAligment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        Me.PS_ID.ContentSpaceChar = Global.Microsoft.VisualBasic.ChrW(0)
+        Me.PS_ID.DataPropertyName = "PS_ID"
+        DataGridViewCellStyle6.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        Me.PS_ID.DefaultCellStyle = DataGridViewCellStyle6
+        Me.PS_ID.HeaderText = "PS_ID"
+        Me.PS_ID.IsPrimaryKey = True
+        Me.PS_ID.Name = "PS_ID"
+        Me.PS_ID.ReadOnly = True
+        Me.PS_ID.Visible = False
+        '
+        'UVED_ID
+        '
+        Me.UVED_ID.AllowUserToSee = False
+        Me.UVED_ID.ContentAligment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        Me.UVED_ID.ContentSpaceChar = Global.Microsoft.VisualBasic.ChrW(0)
+        Me.UVED_ID.DataPropertyName = "UVED_ID"
+        DataGridViewCellStyle7.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        Me.UVED_ID.DefaultCellStyle = DataGridViewCellStyle7
+        Me.UVED_ID.HeaderText = "UVED_ID"
+        Me.UVED_ID.IsPrimaryKey = True
+        Me.UVED_ID.Name = "UVED_ID"
+        Me.UVED_ID.ReadOnly = True
+        Me.UVED_ID.Visible = False
+        '
+        'DATE_MAKE
+        '
+        Me.DATE_MAKE.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.None
+        Me.DATE_MAKE.ContentAligment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        Me.DATE_MAKE.ContentSpaceChar = Global.Microsoft.VisualBasic.ChrW(0)
+        Me.DATE_MAKE.ContentStyle = CType(2, BCCAS.Data.GridViewTextBoxColumn.StyleFormat)
+        Me.DATE_MAKE.DataPropertyName = "DATE_MAKE"
+        DataGridViewCellStyle8.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        DataGridViewCellStyle8.Format = "dd.MM.yyyy HH:mm"
+        Me.DATE_MAKE.DefaultCellStyle = DataGridViewCellStyle8
+        Me.DATE_MAKE.HeaderText = "Дата формирования письма"
+        Me.DATE_MAKE.Name = "DATE_MAKE"
+        Me.DATE_MAKE.ReadOnly = True
+        Me.DATE_MAKE.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.DATE_MAKE.Width = 120
+        '
+        'TYPE_DOING
+        '
+        Me.TYPE_DOING.ContentAligment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        Me.TYPE_DOING.ContentSpaceChar = Global.Microsoft.VisualBasic.ChrW(0)
+        Me.TYPE_DOING.DataPropertyName = "TYPE_DOING"
+        DataGridViewCellStyle9.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        Me.TYPE_DOING.DefaultCellStyle = DataGridViewCellStyle9
+        Me.TYPE_DOING.HeaderText = "Действия, выполняемые при формировании письма"
+        Me.TYPE_DOING.Name = "TYPE_DOING"
+        Me.TYPE_DOING.ReadOnly = True
+        Me.TYPE_DOING.Width = 230
+        '
+        'N_PS
+        '
+        Me.N_PS.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.None
+        Me.N_PS.ContentAligment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        Me.N_PS.ContentSpaceChar = Global.Microsoft.VisualBasic.ChrW(0)
+        Me.N_PS.DataPropertyName = "N_PS"
+        DataGridViewCellStyle10.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        Me.N_PS.DefaultCellStyle = DataGridViewCellStyle10
+        Me.N_PS.HeaderText = "Номер УК"
+        Me.N_PS.Name = "N_PS"
+        Me.N_PS.ReadOnly = True
+        Me.N_PS.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.N_PS.Width = 140
+        '
+        'D_PS
+        '
+        Me.D_PS.ContentAligment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        Me.D_PS.ContentSpaceChar = Global.Microsoft.VisualBasic.ChrW(0)
+        Me.D_PS.ContentStyle = CType(2, BCCAS.Data.GridViewTextBoxColumn.StyleFormat)
+        Me.D_PS.DataPropertyName = "D_PS"
+        DataGridViewCellStyle11.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        DataGridViewCellStyle11.Format = "dd.MM.yyyy"
+        Me.D_PS.DefaultCellStyle = DataGridViewCellStyle11
+        Me.D_PS.HeaderText = "Дата УК"
+        Me.D_PS.Name = "D_PS"
+        Me.D_PS.ReadOnly = True
+        Me.D_PS.Width = 90
+        '
+        'KVALK
+        '
+        Me.KVALK.ContentAligment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        Me.KVALK.ContentSpaceChar = Global.Microsoft.VisualBasic.ChrW(0)
+        Me.KVALK.DataPropertyName = "KVALK"
+        DataGridViewCellStyle12.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        Me.KVALK.DefaultCellStyle = DataGridViewCellStyle12
+        Me.KVALK.HeaderText = "Код валюты контракта / кредитного договора"
+        Me.KVALK.Name = "KVALK"
+        Me.KVALK.ReadOnly = True
+        '
+        'SUMK
+        '
+        Me.SUMK.ContentAligment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        Me.SUMK.ContentSpaceChar = Global.Microsoft.VisualBasic.ChrW(0)
+        Me.SUMK.ContentStyle = CType(1, BCCAS.Data.GridViewTextBoxColumn.StyleFormat)
+        Me.SUMK.DataPropertyName = "SUMK"
+        DataGridViewCellStyle13.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle13.Format = "N2"
+        Me.SUMK.DefaultCellStyle = DataGridViewCellStyle13
+        Me.SUMK.HeaderText = "Сумма контракта / кредитного договора"
+        Me.SUMK.Name = "SUMK"
+        Me.SUMK.ReadOnly = True
+        Me.SUMK.Width = 120
+        '
+        'D_END
+        '
+        Me.D_END.ContentAligment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        Me.D_END.ContentSpaceChar = Global.Microsoft.VisualBasic.ChrW(0)
+        Me.D_END.ContentStyle = CType(2, BCCAS.Data.GridViewTextBoxColumn.StyleFormat)
+        Me.D_END.DataPropertyName = "D_END"
+        DataGridViewCellStyle14.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        DataGridViewCellStyle14.Format = "dd.MM.yyyy"
+        Me.D_END.DefaultCellStyle = DataGridViewCellStyle14
+        Me.D_END.HeaderText = "Дата завершения исполнения обязательств"
+        Me.D_END.Name = "D_END"
+        Me.D_END.ReadOnly = True
+        Me.D_END.Width = 120
+        '
+        'D_CLOSE
+        '
+        Me.D_CLOSE.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.None
+        Me.D_CLOSE.ContentAligment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        Me.D_CLOSE.ContentSpaceChar = Global.Microsoft.VisualBasic.ChrW(0)
+        Me.D_CLOSE.ContentStyle = CType(2, BCCAS.Data.GridViewTextBoxColumn.StyleFormat)
+        Me.D_CLOSE.DataPropertyName = "D_CLOSE"
+        DataGridViewCellStyle15.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        DataGridViewCellStyle15.Format = "dd.MM.yyyy"
+        Me.D_CLOSE.DefaultCellStyle = DataGridViewCellStyle15
+        Me.D_CLOSE.HeaderText = "Дата снятия с учёта УК"
+        Me.D_CLOSE.Name = "D_CLOSE"
+        Me.D_CLOSE.ReadOnly = True
+        Me.D_CLOSE.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.D_CLOSE.Width = 90
+        '
+        'NAMER
+        '
+        Me.NAMER.ContentAligment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        Me.NAMER.ContentSpaceChar = Global.Microsoft.VisualBasic.ChrW(0)
+        Me.NAMER.DataPropertyName = "NAMER"
+        DataGridViewCellStyle16.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        Me.NAMER.DefaultCellStyle = DataGridViewCellStyle16
+        Me.NAMER.HeaderText = "Наименование Клиента Банка"
+        Me.NAMER.Name = "NAMER"
+        Me.NAMER.ReadOnly = True
+        Me.NAMER.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.NAMER.Width = 150
+        '
+        'UID_NAME
+        '
+        Me.UID_NAME.ContentAligment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        Me.UID_NAME.ContentSpaceChar = Global.Microsoft.VisualBasic.ChrW(0)
+        Me.UID_NAME.DataPropertyName = "UID_NAME"
+        DataGridViewCellStyle17.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        Me.UID_NAME.DefaultCellStyle = DataGridViewCellStyle17
+        Me.UID_NAME.HeaderText = "Пользователь"
+        Me.UID_NAME.Name = "UID_NAME"
+        Me.UID_NAME.ReadOnly = True
+        Me.UID_NAME.Width = 130
+        '
+        'FILE_NAME
+        '
+        Me.FILE_NAME.ContentAligment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        Me.FILE_NAME.ContentSpaceChar = Global.Microsoft.VisualBasic.ChrW(0)
+        Me.FILE_NAME.DataPropertyName = "FILE_NAME"
+        DataGridViewCellStyle18.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        Me.FILE_NAME.DefaultCellStyle = DataGridViewCellStyle18
+        Me.FILE_NAME.HeaderText = "Имя файла с письмом"
+        Me.FILE_NAME.Name = "FILE_NAME"
+        Me.FILE_NAME.ReadOnly = True
+        Me.FILE_NAME.Width = 450
+        '
+        'FrmUVED_ENDPS_LOG
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScroll = True
+        Me.CancelButton = Me.BtnExit
+        Me.ClientSize = New System.Drawing.Size(652, 421)
+        Me.Controls.Add(Me.GridDoc)
+        Me.Controls.Add(Me.LbNAMER)
+        Me.Controls.Add(Me.LbCount)
+        Me.Controls.Add(Me.BtnDelAll)
+        Me.Controls.Add(Me.BtnExit)
+        Me.Controls.Add(Me.BtnDel)
+        Me.Controls.Add(Me.GroupBox1)
+        Me.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(204, Byte))
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.MinimizeBox = False
+        Me.Name = "FrmUVED_ENDPS_LOG"
+        Me.SizeGripStyle = System.Windows.Forms.SizeGripStyle.Show
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Журнал формирования писем с информацией об истекшем УК"
+        Me.GroupBox1.ResumeLayout(False)
+        Me.GroupBox1.PerformLayout()
+        CType(Me.GridDoc, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents BtnDel As System.Windows.Forms.Button
+    Friend WithEvents BtnExit As System.Windows.Forms.Button
+    Friend WithEvents BtnDelAll As System.Windows.Forms.Button
+    Friend WithEvents BtnFilter As System.Windows.Forms.Button
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents cmbUSER As System.Windows.Forms.ComboBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents BtnClearAll As System.Windows.Forms.Button
+    Friend WithEvents BtnClear As System.Windows.Forms.Button
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents cmbResidents As System.Windows.Forms.ComboBox
+    Friend WithEvents btnFindResident As System.Windows.Forms.Button
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents tbDATE_MAKE_PO As System.Windows.Forms.TextBox
+    Friend WithEvents cmbTypeDoing As System.Windows.Forms.ComboBox
+    Friend WithEvents tbDATE_MAKE_C As System.Windows.Forms.TextBox
+    Friend WithEvents LbCount As System.Windows.Forms.Label
+    Friend WithEvents LbNAMER As System.Windows.Forms.Label
+    Friend WithEvents btnMonth_DATE_MAKE_C As System.Windows.Forms.Button
+    Friend WithEvents btnMonth_DATE_MAKE_PO As System.Windows.Forms.Button
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents GridDoc As BCCAS.Data.GridView
+    Friend WithEvents RESIDENT_ID As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents PS_ID As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents UVED_ID As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents DATE_MAKE As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents TYPE_DOING As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents N_PS As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents D_PS As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents KVALK As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents SUMK As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents D_END As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents D_CLOSE As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents NAMER As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents UID_NAME As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents FILE_NAME As BCCAS.Data.GridViewTextBoxColumn
+End Class

@@ -1,0 +1,4 @@
+Partial Class FrmUVED_RUB
+    Inherits System.Windows.Forms.Form
+
+End Class

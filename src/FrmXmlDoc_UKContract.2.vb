@@ -1,0 +1,4 @@
+Partial Public Class FrmXmlDoc_UKContract
+    Inherits System.Windows.Forms.Form
+
+End Class

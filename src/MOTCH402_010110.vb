@@ -1,0 +1,213 @@
+Imports System.ComponentModel
+
+''' <summary>
+''' Typed wrapper over the embedded report MOTCH402_010110.rpt. Sections and parameters are reached
+''' by position, so every index below must match the section and parameter order stored in the .rpt
+''' file.
+''' </summary>
+Public Class MOTCH402_010110
+	Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+	Public Overrides Property ResourceName() As String
+		Get
+			' The setter ignores writes, so the report file name cannot be redirected at run time.
+			Return "MOTCH402_010110.rpt"
+		End Get
+		Set(ByVal value As String)
+			' Do nothing
+		End Set
+	End Property
+
+	Public Overrides Property NewGenerator() As Boolean
+		Get
+			' Always True; assignments are discarded.
+			Return True
+		End Get
+		Set(ByVal value As Boolean)
+			' Do nothing
+		End Set
+	End Property
+
+	Public Overrides Property FullResourceName() As String
+		Get
+			' Must equal the root namespace plus the embedded file name, because the report is
+			' looked up by this exact string.
+			Return "ELSANOR.MOTCH402_010110.rpt"
+		End Get
+		Set(ByVal value As String)
+			' Do nothing
+		End Set
+	End Property
+
+	<Browsable(False)> _
+	<DesignerSerializationVisibility(System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+	Public ReadOnly Property Section1() As CrystalDecisions.CrystalReports.Engine.Section
+		Get
+			' Section names do not follow index order: Section1 is index 0, Section9 is 1,
+			' Section7 is 2. Adding, removing or moving a section in the .rpt shifts every later
+			' index.
+			Return Me.ReportDefinition.Sections(0)
+		End Get
+	End Property
+
+	<Browsable(False)> _
+	<DesignerSerializationVisibilityAttribute(System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+	Public ReadOnly Property Section9() As CrystalDecisions.CrystalReports.Engine.Section
+		Get
+			Return Me.ReportDefinition.Sections(1)
+		End Get
+	End Property
+
+	<Browsable(False)> _
+	<DesignerSerializationVisibilityAttribute(System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+	Public ReadOnly Property Section7() As CrystalDecisions.CrystalReports.Engine.Section
+		Get
+			Return Me.ReportDefinition.Sections(2)
+		End Get
+	End Property
+
+	<Browsable(False)> _
+	<DesignerSerializationVisibilityAttribute(System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+	Public ReadOnly Property Section11() As CrystalDecisions.CrystalReports.Engine.Section
+		Get
+			Return Me.ReportDefinition.Sections(3)
+		End Get
+	End Property
+
+	<Browsable(False)> _
+	<DesignerSerializationVisibilityAttribute(System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+	Public ReadOnly Property Section15() As CrystalDecisions.CrystalReports.Engine.Section
+		Get
+			Return Me.ReportDefinition.Sections(4)
+		End Get
+	End Property
+
+	<Browsable(False)> _
+	<DesignerSerializationVisibilityAttribute(System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+	Public ReadOnly Property Section18() As CrystalDecisions.CrystalReports.Engine.Section
+		Get
+			Return Me.ReportDefinition.Sections(5)
+		End Get
+	End Property
+
+	<Browsable(False)> _
+	<DesignerSerializationVisibilityAttribute(System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+	Public ReadOnly Property Section13() As CrystalDecisions.CrystalReports.Engine.Section
+		Get
+			Return Me.ReportDefinition.Sections(6)
+		End Get
+	End Property
+
+	<Browsable(False)> _
+	<DesignerSerializationVisibilityAttribute(System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+	Public ReadOnly Property Section3() As CrystalDecisions.CrystalReports.Engine.Section
+		Get
+			Return Me.ReportDefinition.Sections(7)
+		End Get
+	End Property
+
+	<Browsable(False)> _
+	<DesignerSerializationVisibilityAttribute(System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+	Public ReadOnly Property Section12() As CrystalDecisions.CrystalReports.Engine.Section
+		Get
+			Return Me.ReportDefinition.Sections(8)
+		End Get
+	End Property
+
+	<Browsable(False)> _
+	<DesignerSerializationVisibilityAttribute(System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+	Public ReadOnly Property Section16() As CrystalDecisions.CrystalReports.Engine.Section
+		Get
+			Return Me.ReportDefinition.Sections(9)
+		End Get
+	End Property
+
+	<Browsable(False)> _
+	<DesignerSerializationVisibilityAttribute(System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+	Public ReadOnly Property Section5() As CrystalDecisions.CrystalReports.Engine.Section
+		Get
+			' Last of 11 sections, indices 0 to 10.
+			Return Me.ReportDefinition.Sections(10)
+		End Get
+	End Property
+
+	<Browsable(False)> _
+	<DesignerSerializationVisibilityAttribute(System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+	Public ReadOnly Property Parameter_BANKS_INCLUDE_COUNT() As CrystalDecisions.Shared.IParameterField
+		Get
+			' Parameters are positional too: 0 is the bank-inclusion count, 1 the month, 2 the
+			' year. The 010112 and 010113 reports swap month and year, so parameter indices cannot
+			' be copied between those reports and this one.
+			Return Me.DataDefinition.ParameterFields(0)
+		End Get
+	End Property
+
+	<Browsable(False)> _
+	<DesignerSerializationVisibilityAttribute(System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+	Public ReadOnly Property Parameter_MONTH() As CrystalDecisions.Shared.IParameterField
+		Get
+			Return Me.DataDefinition.ParameterFields(1)
+		End Get
+	End Property
+
+	<Browsable(False)> _
+	<DesignerSerializationVisibilityAttribute(System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+	Public ReadOnly Property Parameter_YEAR() As CrystalDecisions.Shared.IParameterField
+		Get
+			Return Me.DataDefinition.ParameterFields(2)
+		End Get
+	End Property
+End Class
+
+
+''' <summary>
+''' Component that lets a report viewer create and cache instances of MOTCH402_010110.
+''' </summary>
+<Global.System.Drawing.ToolboxBitmapAttribute(GetType(CrystalDecisions.Shared.ExportOptions), "report.bmp")> _
+Public Class CachedMOTCH402_010110
+	Inherits System.ComponentModel.Component
+	Implements CrystalDecisions.ReportSource.ICachedReport
+
+	Public Overridable Property IsCacheable() As Boolean Implements CrystalDecisions.ReportSource.ICachedReport.IsCacheable
+		Get
+			' Always True; the setter ignores values, so caching cannot be switched off through
+			' this property.
+			Return True
+		End Get
+		Set(ByVal Value As Boolean)
+		End Set
+	End Property
+
+	Public Overridable Property ShareDBLogonInfo() As Boolean Implements CrystalDecisions.ReportSource.ICachedReport.ShareDBLogonInfo
+		Get
+			' Always False, and writes are discarded, so database logon information is not shared.
+			Return False
+		End Get
+		Set(ByVal Value As Boolean)
+		End Set
+	End Property
+
+	Public Overridable Property CacheTimeOut() As TimeSpan Implements CrystalDecisions.ReportSource.ICachedReport.CacheTimeOut
+		Get
+			' Uses the library default timeout; assigned values are discarded.
+			Return CrystalDecisions.ReportSource.CachedReportConstants.DEFAULT_TIMEOUT
+		End Get
+		Set(ByVal value As TimeSpan)
+		End Set
+	End Property
+
+	Public Overridable Function CreateReport() As CrystalDecisions.CrystalReports.Engine.ReportDocument Implements CrystalDecisions.ReportSource.ICachedReport.CreateReport
+		Dim rptDoc As MOTCH402_010110
+		' A new document is built on every call; reuse is left to the viewer's cache.
+		rptDoc = New MOTCH402_010110
+		' Passes on this component's site, which is Nothing when the component is not sited.
+		rptDoc.Site = Me.Site
+		Return rptDoc
+	End Function
+
+	Public Overridable Function GetCustomizedCacheKey(ByVal request As CrystalDecisions.Shared.RequestContext) As String Implements CrystalDecisions.ReportSource.ICachedReport.GetCustomizedCacheKey
+		' No request-specific key is supplied, so month, year and bank count are not folded into a
+		' key here.
+		Return Nothing
+	End Function
+End Class

@@ -1,0 +1,218 @@
+Imports System.ComponentModel
+
+''' <summary>
+''' Typed wrapper over the embedded report MOTCH402_010113.rpt. It shares the 12-section layout and
+''' year-before-month parameter order of 010112, not those of 010110 and 010111.
+''' </summary>
+Public Class MOTCH402_010113
+	Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+	Public Overrides Property ResourceName() As String
+		Get
+			' The setter ignores writes, so the file name stays fixed.
+			Return "MOTCH402_010113.rpt"
+		End Get
+		Set(ByVal value As String)
+			' Do nothing
+		End Set
+	End Property
+
+	Public Overrides Property NewGenerator() As Boolean
+		Get
+			' Always True; assignments are dropped.
+			Return True
+		End Get
+		Set(ByVal value As Boolean)
+			' Do nothing
+		End Set
+	End Property
+
+	Public Overrides Property FullResourceName() As String
+		Get
+			' Must match the root namespace plus the embedded file name; the report is found by
+			' this exact string.
+			Return "ELSANOR.MOTCH402_010113.rpt"
+		End Get
+		Set(ByVal value As String)
+			' Do nothing
+		End Set
+	End Property
+
+	<Browsable(False)> _
+	<DesignerSerializationVisibilityAttribute(System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+	Public ReadOnly Property Section1() As CrystalDecisions.CrystalReports.Engine.Section
+		Get
+			' Access is by position: Section1 is 0, Section9 is 1, Section7 is 2. Adding, removing
+			' or moving a section in the .rpt shifts the later indices.
+			Return Me.ReportDefinition.Sections(0)
+		End Get
+	End Property
+
+	<Browsable(False)> _
+	<DesignerSerializationVisibilityAttribute(System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+	Public ReadOnly Property Section9() As CrystalDecisions.CrystalReports.Engine.Section
+		Get
+			Return Me.ReportDefinition.Sections(1)
+		End Get
+	End Property
+
+	<Browsable(False)> _
+	<DesignerSerializationVisibilityAttribute(System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+	Public ReadOnly Property Section7() As CrystalDecisions.CrystalReports.Engine.Section
+		Get
+			Return Me.ReportDefinition.Sections(2)
+		End Get
+	End Property
+
+	<Browsable(False)> _
+	<DesignerSerializationVisibilityAttribute(System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+	Public ReadOnly Property Section11() As CrystalDecisions.CrystalReports.Engine.Section
+		Get
+			Return Me.ReportDefinition.Sections(3)
+		End Get
+	End Property
+
+	<Browsable(False)> _
+	<DesignerSerializationVisibilityAttribute(System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+	Public ReadOnly Property Section15() As CrystalDecisions.CrystalReports.Engine.Section
+		Get
+			Return Me.ReportDefinition.Sections(4)
+		End Get
+	End Property
+
+	<Browsable(False)> _
+	<DesignerSerializationVisibilityAttribute(System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+	Public ReadOnly Property Section18() As CrystalDecisions.CrystalReports.Engine.Section
+		Get
+			Return Me.ReportDefinition.Sections(5)
+		End Get
+	End Property
+
+	<Browsable(False)> _
+	<DesignerSerializationVisibilityAttribute(System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+	Public ReadOnly Property Section13() As CrystalDecisions.CrystalReports.Engine.Section
+		Get
+			Return Me.ReportDefinition.Sections(6)
+		End Get
+	End Property
+
+	<Browsable(False)> _
+	<DesignerSerializationVisibilityAttribute(System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+	Public ReadOnly Property Section3() As CrystalDecisions.CrystalReports.Engine.Section
+		Get
+			Return Me.ReportDefinition.Sections(7)
+		End Get
+	End Property
+
+	<Browsable(False)> _
+	<DesignerSerializationVisibilityAttribute(System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+	Public ReadOnly Property Section12() As CrystalDecisions.CrystalReports.Engine.Section
+		Get
+			Return Me.ReportDefinition.Sections(8)
+		End Get
+	End Property
+
+	<Browsable(False)> _
+	<DesignerSerializationVisibilityAttribute(System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+	Public ReadOnly Property Section8() As CrystalDecisions.CrystalReports.Engine.Section
+		Get
+			' Section8 sits at index 9, pushing Section16 to 10 and Section5 to 11.
+			Return Me.ReportDefinition.Sections(9)
+		End Get
+	End Property
+
+	<Browsable(False)> _
+	<DesignerSerializationVisibilityAttribute(System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+	Public ReadOnly Property Section16() As CrystalDecisions.CrystalReports.Engine.Section
+		Get
+			Return Me.ReportDefinition.Sections(10)
+		End Get
+	End Property
+
+	<Browsable(False)> _
+	<DesignerSerializationVisibilityAttribute(System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+	Public ReadOnly Property Section5() As CrystalDecisions.CrystalReports.Engine.Section
+		Get
+			' Last of 12 sections, indices 0 to 11.
+			Return Me.ReportDefinition.Sections(11)
+		End Get
+	End Property
+
+	<Browsable(False)> _
+	<DesignerSerializationVisibilityAttribute(System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+	Public ReadOnly Property Parameter_BANKS_INCLUDE_COUNT() As CrystalDecisions.Shared.IParameterField
+		Get
+			' Index 0 is the bank-inclusion count, as in the other three reports.
+			Return Me.DataDefinition.ParameterFields(0)
+		End Get
+	End Property
+
+	<Browsable(False)> _
+	<DesignerSerializationVisibilityAttribute(System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+	Public ReadOnly Property Parameter_YEAR() As CrystalDecisions.Shared.IParameterField
+		Get
+			' Year is index 1 and month is 2 here. Code written for 010110 or 010111, where month
+			' is 1, would swap the two inputs.
+			Return Me.DataDefinition.ParameterFields(1)
+		End Get
+	End Property
+
+	<Browsable(False)> _
+	<DesignerSerializationVisibilityAttribute(System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+	Public ReadOnly Property Parameter_MONTH() As CrystalDecisions.Shared.IParameterField
+		Get
+			Return Me.DataDefinition.ParameterFields(2)
+		End Get
+	End Property
+End Class
+
+
+''' <summary>
+''' Component that lets a report viewer create and cache instances of MOTCH402_010113.
+''' </summary>
+<Global.System.Drawing.ToolboxBitmapAttribute(GetType(CrystalDecisions.Shared.ExportOptions), "report.bmp")> _
+Public Class CachedMOTCH402_010113
+	Inherits System.ComponentModel.Component
+	Implements CrystalDecisions.ReportSource.ICachedReport
+
+	Public Overridable Property IsCacheable() As Boolean Implements CrystalDecisions.ReportSource.ICachedReport.IsCacheable
+		Get
+			' Always True; the empty setter means caching cannot be disabled here.
+			Return True
+		End Get
+		Set(ByVal Value As Boolean)
+		End Set
+	End Property
+
+	Public Overridable Property ShareDBLogonInfo() As Boolean Implements CrystalDecisions.ReportSource.ICachedReport.ShareDBLogonInfo
+		Get
+			' Always False, and writes are discarded, so database logon information is not shared.
+			Return False
+		End Get
+		Set(ByVal Value As Boolean)
+		End Set
+	End Property
+
+	Public Overridable Property CacheTimeOut() As TimeSpan Implements CrystalDecisions.ReportSource.ICachedReport.CacheTimeOut
+		Get
+			' Library default timeout; assigned values are ignored.
+			Return CrystalDecisions.ReportSource.CachedReportConstants.DEFAULT_TIMEOUT
+		End Get
+		Set(ByVal value As TimeSpan)
+		End Set
+	End Property
+
+	Public Overridable Function CreateReport() As CrystalDecisions.CrystalReports.Engine.ReportDocument Implements CrystalDecisions.ReportSource.ICachedReport.CreateReport
+		Dim rptDoc As MOTCH402_010113
+		' Each call builds a fresh document; the viewer's cache decides reuse.
+		rptDoc = New MOTCH402_010113
+		' Carries over this component's site, which is Nothing when the component is not sited.
+		rptDoc.Site = Me.Site
+		Return rptDoc
+	End Function
+
+	Public Overridable Function GetCustomizedCacheKey(ByVal request As CrystalDecisions.Shared.RequestContext) As String Implements CrystalDecisions.ReportSource.ICachedReport.GetCustomizedCacheKey
+		' No request-specific key is supplied; parameter values are not folded into a key here.
+		Return Nothing
+	End Function
+End Class

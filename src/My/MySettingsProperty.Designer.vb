@@ -1,0 +1,18 @@
+Option Strict On
+Option Explicit On
+
+
+Namespace My
+    
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute(),  _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+    Friend Module MySettingsProperty
+        
+        <Global.System.ComponentModel.Design.HelpKeywordAttribute("My.Settings")>  _
+        Friend ReadOnly Property Settings() As Global.ELSANOR.Settings
+            Get
+                Return Global.ELSANOR.Settings.Default
+            End Get
+        End Property
+    End Module
+End Namespace

@@ -1,0 +1,555 @@
+Partial Public Class PS_Credit_DS
+    Inherits Global.System.Data.DataSet
+    
+    Partial Public Class PS_MOD_SELECT_LASTRow
+        Inherits Global.System.Data.DataRow
+        
+        Private tablePS_MOD_SELECT_LAST As PS_MOD_SELECT_LASTDataTable
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Sub SetD_MOD_EGRULNull()
+            Me(Me.tablePS_MOD_SELECT_LAST.D_MOD_EGRULColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+    
+    '''<summary>
+    '''Represents strongly named DataRow class.
+    '''</summary>
+    Partial Public Class IN_PART_SELECT_BY_PSRow
+        Inherits Global.System.Data.DataRow
+        
+        Private tableIN_PART_SELECT_BY_PS As IN_PART_SELECT_BY_PSDataTable
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
+            MyBase.New(rb)
+            Me.tableIN_PART_SELECT_BY_PS = CType(Me.Table,IN_PART_SELECT_BY_PSDataTable)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property NPP() As Integer
+            Get
+                Try 
+                    Return CType(Me(Me.tableIN_PART_SELECT_BY_PS.NPPColumn),Integer)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'NPP' в таблице 'IN_PART_SELECT_BY_PS' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableIN_PART_SELECT_BY_PS.NPPColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property BANK_ID() As Integer
+            Get
+                Try 
+                    Return CType(Me(Me.tableIN_PART_SELECT_BY_PS.BANK_IDColumn),Integer)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'BANK_ID' в таблице 'IN_PART_SELECT_BY_PS' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableIN_PART_SELECT_BY_PS.BANK_IDColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property RESIDENT_ID() As Integer
+            Get
+                Try 
+                    Return CType(Me(Me.tableIN_PART_SELECT_BY_PS.RESIDENT_IDColumn),Integer)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'RESIDENT_ID' в таблице 'IN_PART_SELECT_BY_PS' равно DBNu"& _ 
+                            "ll.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableIN_PART_SELECT_BY_PS.RESIDENT_IDColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property PARTNER_ID() As Integer
+            Get
+                Try 
+                    Return CType(Me(Me.tableIN_PART_SELECT_BY_PS.PARTNER_IDColumn),Integer)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'PARTNER_ID' в таблице 'IN_PART_SELECT_BY_PS' равно DBNu"& _ 
+                            "ll.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableIN_PART_SELECT_BY_PS.PARTNER_IDColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property NAMEP() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableIN_PART_SELECT_BY_PS.NAMEPColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'NAMEP' в таблице 'IN_PART_SELECT_BY_PS' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableIN_PART_SELECT_BY_PS.NAMEPColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property KODS() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableIN_PART_SELECT_BY_PS.KODSColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'KODS' в таблице 'IN_PART_SELECT_BY_PS' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableIN_PART_SELECT_BY_PS.KODSColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property INN() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableIN_PART_SELECT_BY_PS.INNColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'INN' в таблице 'IN_PART_SELECT_BY_PS' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableIN_PART_SELECT_BY_PS.INNColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property ADRES() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableIN_PART_SELECT_BY_PS.ADRESColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'ADRES' в таблице 'IN_PART_SELECT_BY_PS' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableIN_PART_SELECT_BY_PS.ADRESColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property TYPE() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableIN_PART_SELECT_BY_PS.TYPEColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'TYPE' в таблице 'IN_PART_SELECT_BY_PS' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableIN_PART_SELECT_BY_PS.TYPEColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property _REGION() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableIN_PART_SELECT_BY_PS.REGIONColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'REGION' в таблице 'IN_PART_SELECT_BY_PS' равно DBNull."& _ 
+                            "", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableIN_PART_SELECT_BY_PS.REGIONColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property PUNKT() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableIN_PART_SELECT_BY_PS.PUNKTColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'PUNKT' в таблице 'IN_PART_SELECT_BY_PS' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableIN_PART_SELECT_BY_PS.PUNKTColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property STREET() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableIN_PART_SELECT_BY_PS.STREETColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'STREET' в таблице 'IN_PART_SELECT_BY_PS' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableIN_PART_SELECT_BY_PS.STREETColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property HOUSE() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableIN_PART_SELECT_BY_PS.HOUSEColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'HOUSE' в таблице 'IN_PART_SELECT_BY_PS' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableIN_PART_SELECT_BY_PS.HOUSEColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property KORPUS() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableIN_PART_SELECT_BY_PS.KORPUSColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'KORPUS' в таблице 'IN_PART_SELECT_BY_PS' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableIN_PART_SELECT_BY_PS.KORPUSColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property OFFICE() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableIN_PART_SELECT_BY_PS.OFFICEColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'OFFICE' в таблице 'IN_PART_SELECT_BY_PS' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableIN_PART_SELECT_BY_PS.OFFICEColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property OGRNIP() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableIN_PART_SELECT_BY_PS.OGRNIPColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'OGRNIP' в таблице 'IN_PART_SELECT_BY_PS' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableIN_PART_SELECT_BY_PS.OGRNIPColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property KIO() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableIN_PART_SELECT_BY_PS.KIOColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'KIO' в таблице 'IN_PART_SELECT_BY_PS' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableIN_PART_SELECT_BY_PS.KIOColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property OKATO() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableIN_PART_SELECT_BY_PS.OKATOColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'OKATO' в таблице 'IN_PART_SELECT_BY_PS' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableIN_PART_SELECT_BY_PS.OKATOColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property DGR() As Date
+            Get
+                Try 
+                    Return CType(Me(Me.tableIN_PART_SELECT_BY_PS.DGRColumn),Date)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'DGR' в таблице 'IN_PART_SELECT_BY_PS' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableIN_PART_SELECT_BY_PS.DGRColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property OKPO() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableIN_PART_SELECT_BY_PS.OKPOColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'OKPO' в таблице 'IN_PART_SELECT_BY_PS' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableIN_PART_SELECT_BY_PS.OKPOColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property OKATO_LOC() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableIN_PART_SELECT_BY_PS.OKATO_LOCColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'OKATO_LOC' в таблице 'IN_PART_SELECT_BY_PS' равно DBNu"& _ 
+                            "ll.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableIN_PART_SELECT_BY_PS.OKATO_LOCColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property CHECK321P() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableIN_PART_SELECT_BY_PS.CHECK321PColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'CHECK321P' в таблице 'IN_PART_SELECT_BY_PS' равно DBN"& _ 
+                            "ull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableIN_PART_SELECT_BY_PS.CHECK321PColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property KODCN0() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableIN_PART_SELECT_BY_PS.KODCN0Column),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'KODCN0' в таблице 'IN_PART_SELECT_BY_PS' равно DBNull."& _ 
+                            "", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableIN_PART_SELECT_BY_PS.KODCN0Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property ADRESS_R0() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableIN_PART_SELECT_BY_PS.ADRESS_R0Column),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'ADRESS_R0' в таблице 'IN_PART_SELECT_BY_PS' равно DBNu"& _ 
+                            "ll.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableIN_PART_SELECT_BY_PS.ADRESS_R0Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property ADRESS_G0() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableIN_PART_SELECT_BY_PS.ADRESS_G0Column),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'ADRESS_G0' в таблице 'IN_PART_SELECT_BY_PS' равно DBNu"& _ 
+                            "ll.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableIN_PART_SELECT_BY_PS.ADRESS_G0Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property ADRESS_U0() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableIN_PART_SELECT_BY_PS.ADRESS_U0Column),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'ADRESS_U0' в таблице 'IN_PART_SELECT_BY_PS' равно DBNu"& _ 
+                            "ll.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableIN_PART_SELECT_BY_PS.ADRESS_U0Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property ADRESS_D0() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableIN_PART_SELECT_BY_PS.ADRESS_D0Column),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'ADRESS_D0' в таблице 'IN_PART_SELECT_BY_PS' равно DBNu"& _ 
+                            "ll.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableIN_PART_SELECT_BY_PS.ADRESS_D0Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property ADRESS_K0() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableIN_PART_SELECT_BY_PS.ADRESS_K0Column),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'ADRESS_K0' в таблице 'IN_PART_SELECT_BY_PS' равно DBNu"& _ 
+                            "ll.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableIN_PART_SELECT_BY_PS.ADRESS_K0Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property ADRESS_O0() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableIN_PART_SELECT_BY_PS.ADRESS_O0Column),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'ADRESS_O0' в таблице 'IN_PART_SELECT_BY_PS' равно DBNu"& _ 
+                            "ll.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableIN_PART_SELECT_BY_PS.ADRESS_O0Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property KD0() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableIN_PART_SELECT_BY_PS.KD0Column),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'KD0' в таблице 'IN_PART_SELECT_BY_PS' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableIN_PART_SELECT_BY_PS.KD0Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property SD0() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableIN_PART_SELECT_BY_PS.SD0Column),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'SD0' в таблице 'IN_PART_SELECT_BY_PS' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableIN_PART_SELECT_BY_PS.SD0Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property VD01() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableIN_PART_SELECT_BY_PS.VD01Column),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'VD01' в таблице 'IN_PART_SELECT_BY_PS' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableIN_PART_SELECT_BY_PS.VD01Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property VD02() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableIN_PART_SELECT_BY_PS.VD02Column),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'VD02' в таблице 'IN_PART_SELECT_BY_PS' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableIN_PART_SELECT_BY_PS.VD02Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property VD03() As Date
+            Get
+                Try 
+                    Return CType(Me(Me.tableIN_PART_SELECT_BY_PS.VD03Column),Date)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'VD03' в таблице 'IN_PART_SELECT_BY_PS' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableIN_PART_SELECT_BY_PS.VD03Column) = value
+            End Set
+        End Property
+        
+    End Class
+    
+End Class

@@ -1,0 +1,528 @@
+Option Strict Off
+Option Explicit On
+
+Partial Public Class PS_REPORT_DS
+    Inherits Global.System.Data.DataSet
+    
+    Partial Public Class PS_SELECT_BY_IDRow
+        Inherits Global.System.Data.DataRow
+        
+        Private tablePS_SELECT_BY_ID As PS_SELECT_BY_IDDataTable
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property IS_CONTRACT() As Integer
+            Get
+                Try 
+                    Return CType(Me(Me.tablePS_SELECT_BY_ID.IS_CONTRACTColumn),Integer)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'IS_CONTRACT' в таблице 'PS_SELECT_BY_ID' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePS_SELECT_BY_ID.IS_CONTRACTColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property D_PS() As Date
+            Get
+                Try 
+                    Return CType(Me(Me.tablePS_SELECT_BY_ID.D_PSColumn),Date)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'D_PS' в таблице 'PS_SELECT_BY_ID' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePS_SELECT_BY_ID.D_PSColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property DKOR() As Date
+            Get
+                Return CType(Me(Me.tablePS_SELECT_BY_ID.DKORColumn),Date)
+            End Get
+            Set
+                Me(Me.tablePS_SELECT_BY_ID.DKORColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property N_PS_OLD() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablePS_SELECT_BY_ID.N_PS_OLDColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'N_PS_OLD' в таблице 'PS_SELECT_BY_ID' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePS_SELECT_BY_ID.N_PS_OLDColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property N_PS_DR() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablePS_SELECT_BY_ID.N_PS_DRColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'N_PS_DR' в таблице 'PS_SELECT_BY_ID' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePS_SELECT_BY_ID.N_PS_DRColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property N_PS_MOD() As Integer
+            Get
+                Try 
+                    Return CType(Me(Me.tablePS_SELECT_BY_ID.N_PS_MODColumn),Integer)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'N_PS_MOD' в таблице 'PS_SELECT_BY_ID' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePS_SELECT_BY_ID.N_PS_MODColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property D_PS_MOD() As Date
+            Get
+                Try 
+                    Return CType(Me(Me.tablePS_SELECT_BY_ID.D_PS_MODColumn),Date)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'D_PS_MOD' в таблице 'PS_SELECT_BY_ID' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePS_SELECT_BY_ID.D_PS_MODColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property D_CLOSE() As Date
+            Get
+                Try 
+                    Return CType(Me(Me.tablePS_SELECT_BY_ID.D_CLOSEColumn),Date)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'D_CLOSE' в таблице 'PS_SELECT_BY_ID' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePS_SELECT_BY_ID.D_CLOSEColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property O_CLOSE() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablePS_SELECT_BY_ID.O_CLOSEColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'O_CLOSE' в таблице 'PS_SELECT_BY_ID' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePS_SELECT_BY_ID.O_CLOSEColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property F2_R61_G1___F2_R8_1_G1() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablePS_SELECT_BY_ID.F2_R61_G1___F2_R8_1_G1Column),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'F2_R61_G1___F2_R8_1_G1' в таблице 'PS_SELECT_BY_ID' равно " &
+                            "DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePS_SELECT_BY_ID.F2_R61_G1___F2_R8_1_G1Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property F2_R61_G2___F2_R8_1_G2() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablePS_SELECT_BY_ID.F2_R61_G2___F2_R8_1_G2Column),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'F2_R61_G2___F2_R8_1_G2' в таблице 'PS_SELECT_BY_ID' равно " &
+                            "DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePS_SELECT_BY_ID.F2_R61_G2___F2_R8_1_G2Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property F2_R61_G3___F2_R8_1_G3() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablePS_SELECT_BY_ID.F2_R61_G3___F2_R8_1_G3Column),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'F2_R61_G3___F2_R8_1_G3' в таблице 'PS_SELECT_BY_ID' равно " &
+                            "DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePS_SELECT_BY_ID.F2_R61_G3___F2_R8_1_G3Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property F2_R61_G4___F2_R8_1_G4() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablePS_SELECT_BY_ID.F2_R61_G4___F2_R8_1_G4Column),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'F2_R61_G4___F2_R8_1_G4' в таблице 'PS_SELECT_BY_ID' равно " &
+                            "DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePS_SELECT_BY_ID.F2_R61_G4___F2_R8_1_G4Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property F2_R62_G1___F2_R8_3_G1() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablePS_SELECT_BY_ID.F2_R62_G1___F2_R8_3_G1Column),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'F2_R62_G1___F2_R8_3_G1' в таблице 'PS_SELECT_BY_ID' равно " &
+                            "DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePS_SELECT_BY_ID.F2_R62_G1___F2_R8_3_G1Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property F2_R62_G2___F2_R8_3_G2() As Decimal
+            Get
+                Try 
+                    Return CType(Me(Me.tablePS_SELECT_BY_ID.F2_R62_G2___F2_R8_3_G2Column),Decimal)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'F2_R62_G2___F2_R8_3_G2' в таблице 'PS_SELECT_BY_ID' равно " &
+                            "DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePS_SELECT_BY_ID.F2_R62_G2___F2_R8_3_G2Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property F2_R63_USL() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablePS_SELECT_BY_ID.F2_R63_USLColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'F2_R63_USL' в таблице 'PS_SELECT_BY_ID' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePS_SELECT_BY_ID.F2_R63_USLColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property F2_R64_USL() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablePS_SELECT_BY_ID.F2_R64_USLColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'F2_R64_USL' в таблице 'PS_SELECT_BY_ID' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePS_SELECT_BY_ID.F2_R64_USLColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property F2_R65_MFK() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablePS_SELECT_BY_ID.F2_R65_MFKColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'F2_R65_MFK' в таблице 'PS_SELECT_BY_ID' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePS_SELECT_BY_ID.F2_R65_MFKColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property F2_R65_EBRR() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablePS_SELECT_BY_ID.F2_R65_EBRRColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'F2_R65_EBRR' в таблице 'PS_SELECT_BY_ID' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePS_SELECT_BY_ID.F2_R65_EBRRColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property F2_R65_MB() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablePS_SELECT_BY_ID.F2_R65_MBColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'F2_R65_MB' в таблице 'PS_SELECT_BY_ID' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePS_SELECT_BY_ID.F2_R65_MBColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property F2_R65_DMFO() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablePS_SELECT_BY_ID.F2_R65_DMFOColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'F2_R65_DMFO' в таблице 'PS_SELECT_BY_ID' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePS_SELECT_BY_ID.F2_R65_DMFOColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property F2_R65_KRED() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablePS_SELECT_BY_ID.F2_R65_KREDColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'F2_R65_KRED' в таблице 'PS_SELECT_BY_ID' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePS_SELECT_BY_ID.F2_R65_KREDColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property F2_R66_INVEST___F2_R9_3_INVEST() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablePS_SELECT_BY_ID.F2_R66_INVEST___F2_R9_3_INVESTColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'F2_R66_INVEST___F2_R9_3_INVEST' в таблице 'PS_SELECT_BY_ID' р"& _ 
+                            "авно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePS_SELECT_BY_ID.F2_R66_INVEST___F2_R9_3_INVESTColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property F2_R67_SUM___F2_R9_4_SUM() As Decimal
+            Get
+                Try 
+                    Return CType(Me(Me.tablePS_SELECT_BY_ID.F2_R67_SUM___F2_R9_4_SUMColumn),Decimal)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'F2_R67_SUM___F2_R9_4_SUM' в таблице 'PS_SELECT_BY_ID' равно " &
+                            "DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePS_SELECT_BY_ID.F2_R67_SUM___F2_R9_4_SUMColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property UPOLNOMR_ID1() As Integer
+            Get
+                Try 
+                    Return CType(Me(Me.tablePS_SELECT_BY_ID.UPOLNOMR_ID1Column),Integer)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'UPOLNOMR_ID1' в таблице 'PS_SELECT_BY_ID' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePS_SELECT_BY_ID.UPOLNOMR_ID1Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property D_UPOLNOMR1() As Date
+            Get
+                Try 
+                    Return CType(Me(Me.tablePS_SELECT_BY_ID.D_UPOLNOMR1Column),Date)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'D_UPOLNOMR1' в таблице 'PS_SELECT_BY_ID' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePS_SELECT_BY_ID.D_UPOLNOMR1Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property UPOLNOMR_ID2() As Integer
+            Get
+                Try 
+                    Return CType(Me(Me.tablePS_SELECT_BY_ID.UPOLNOMR_ID2Column),Integer)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'UPOLNOMR_ID2' в таблице 'PS_SELECT_BY_ID' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePS_SELECT_BY_ID.UPOLNOMR_ID2Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property D_UPOLNOMR2() As Date
+            Get
+                Try 
+                    Return CType(Me(Me.tablePS_SELECT_BY_ID.D_UPOLNOMR2Column),Date)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'D_UPOLNOMR2' в таблице 'PS_SELECT_BY_ID' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePS_SELECT_BY_ID.D_UPOLNOMR2Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property UPOLNOMB_ID() As Integer
+            Get
+                Try 
+                    Return CType(Me(Me.tablePS_SELECT_BY_ID.UPOLNOMB_IDColumn),Integer)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'UPOLNOMB_ID' в таблице 'PS_SELECT_BY_ID' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePS_SELECT_BY_ID.UPOLNOMB_IDColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property D_UPOLNOMB() As Date
+            Get
+                Try 
+                    Return CType(Me(Me.tablePS_SELECT_BY_ID.D_UPOLNOMBColumn),Date)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'D_UPOLNOMB' в таблице 'PS_SELECT_BY_ID' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePS_SELECT_BY_ID.D_UPOLNOMBColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property DEL_FLAG() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablePS_SELECT_BY_ID.DEL_FLAGColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'DEL_FLAG' в таблице 'PS_SELECT_BY_ID' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePS_SELECT_BY_ID.DEL_FLAGColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property PRIM() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablePS_SELECT_BY_ID.PRIMColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'PRIM' в таблице 'PS_SELECT_BY_ID' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePS_SELECT_BY_ID.PRIMColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property F1_R61_USL() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablePS_SELECT_BY_ID.F1_R61_USLColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'F1_R61_USL' в таблице 'PS_SELECT_BY_ID' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePS_SELECT_BY_ID.F1_R61_USLColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property F1_R62_SROK() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablePS_SELECT_BY_ID.F1_R62_SROKColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'F1_R62_SROK' в таблице 'PS_SELECT_BY_ID' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePS_SELECT_BY_ID.F1_R62_SROKColumn) = value
+            End Set
+        End Property
+        
+    End Class
+    
+End Class
