@@ -299,7 +299,7 @@ Partial Public Class Frm321P
             da.Fill(dsOper)
 
             If dsOper.Tables(0).Rows.Count > 0 Then
-                FileName = TxtFilePath.Text.ToString.Trim & "\" & "MONITOR" & "." & ExcelExt
+                FileName = TxtFilePath.Text.ToString.Trim & "\" & "MONITOR" & "." & VK.ExcelExt
 
                 ExportToExcel(dsOper, True, FileName, True)
                 GC.Collect()

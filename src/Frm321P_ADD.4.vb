@@ -259,7 +259,7 @@ Partial Public Class Frm321P_ADD
     End Function
 
     Private Sub btnFindResident_Click(sender As Object, e As EventArgs) Handles btnFindResident.Click
-        REFRESH.FindInCmb(CType(cmbResident, Object), True, True, "RESIDENT", Nothing)
+        ELSANOR.REFRESH.FindInCmb(CType(cmbResident, Object), True, True, "RESIDENT", Nothing)
     End Sub
 
     ''' <summary>

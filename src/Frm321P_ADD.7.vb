@@ -238,7 +238,7 @@ Partial Public Class Frm321P_ADD
     End Sub
 
     Private Sub btnFindInPartner_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindInPartner.Click
-        REFRESH.FindInCmb(cmbListInPartner, True, False, "", Nothing)
+        ELSANOR.REFRESH.FindInCmb(cmbListInPartner, True, False, "", Nothing)
     End Sub
 
     Private Sub cmbListInPartner_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbListInPartner.SelectedIndexChanged
@@ -426,7 +426,7 @@ Partial Public Class Frm321P_ADD
     End Sub
 
     Private Sub btnFindInPartBank_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindInPartBank.Click
-        REFRESH.FindInCmb(cmbIN_PART_BANKS, True, False, "", Nothing)
+        ELSANOR.REFRESH.FindInCmb(cmbIN_PART_BANKS, True, False, "", Nothing)
     End Sub
 
     Private Sub tbDESCR_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbDESCR.TextChanged

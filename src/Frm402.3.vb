@@ -140,7 +140,7 @@ Partial Public Class Frm402
             If ds.Tables(0).Rows.Count > 0 Then
 
                 ' Вывод на печать в Excel
-                ExportFilename = Path.GetDirectoryName(tbPath.Text.Trim()) & "\" & Path.GetFileNameWithoutExtension(tbPath.Text.Trim()) & Razdel.Trim() & "." & ExcelExt
+                ExportFilename = Path.GetDirectoryName(tbPath.Text.Trim()) & "\" & Path.GetFileNameWithoutExtension(tbPath.Text.Trim()) & Razdel.Trim() & "." & VK.ExcelExt
                 ExportToExcel(ds, True, ExportFilename, True)
 
                 ' Используем функции для освобождения неуправляемой памяти (ресурсов Windows), 

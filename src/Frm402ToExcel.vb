@@ -574,11 +574,11 @@ Public Class Frm402ToExcel
     End Sub
 
     Private Sub btnFindResident_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindResident.Click
-        REFRESH.FindInCmb(CObj(cmbResidents), True, True, "RESIDENT", Nothing)
+        ELSANOR.REFRESH.FindInCmb(CObj(cmbResidents), True, True, "RESIDENT", Nothing)
     End Sub
 
     Private Sub btnFindPS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindSchet.Click
-        REFRESH.FindInCmb(CObj(cmbAccounts), False, False, "", Nothing)
+        ELSANOR.REFRESH.FindInCmb(CObj(cmbAccounts), False, False, "", Nothing)
     End Sub
 
     Private Sub btnSelectAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelectAll.Click

@@ -86,7 +86,7 @@ Partial Public Class Frm402_KLIKO
             If ds.Tables(0).Rows.Count > 0 Then
                 ' The section is appended to the base name. "C:\out\f402.csv" with section "1"
                 ' gives "C:\out\f4021." followed by ExcelExt.
-                sPathExcel = System.IO.Path.GetDirectoryName(tbPath.Text.Trim) & "\" & System.IO.Path.GetFileNameWithoutExtension(tbPath.Text.Trim) & Razdel.Trim & "." & ExcelExt
+                sPathExcel = System.IO.Path.GetDirectoryName(tbPath.Text.Trim) & "\" & System.IO.Path.GetFileNameWithoutExtension(tbPath.Text.Trim) & Razdel.Trim & "." & VK.ExcelExt
                 ExportToExcel(ds, True, sPathExcel, True)
                 ' A collection is forced and pending finalizers are run before the method returns.
                 GC.Collect()

@@ -175,7 +175,7 @@ Partial Public Class Frm4498U
     End Sub
 
     Private Sub btnFindResident_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnFindResident.Click
-        REFRESH.FindInCmb(CObj(cmbResidents), True, True, "RESIDENT", Nothing)
+        ELSANOR.REFRESH.FindInCmb(CObj(cmbResidents), True, True, "RESIDENT", Nothing)
     End Sub
 
     Private Sub BtnFolderBrowser_Click(ByVal sender As Object, ByVal e As EventArgs)

@@ -253,7 +253,7 @@ Partial Public Class Frm4498U_ADD
         cmbPS.SelectedIndex = -1
     End Sub
     Private Sub btnFindResident_Click(sender As Object, e As EventArgs) Handles btnFindResident.Click
-        REFRESH.FindInCmb(cmbResident, True, True, "RESIDENT", Nothing)
+        ELSANOR.REFRESH.FindInCmb(cmbResident, True, True, "RESIDENT", Nothing)
     End Sub
 
 

@@ -1254,11 +1254,11 @@ Public Class Frm4512U_ECKR
     End Sub
 
     Private Sub btnFindResident_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindResident.Click
-        REFRESH.FindInCmb(cmbResidents, True, True, "RESIDENT", Nothing)
+        ELSANOR.REFRESH.FindInCmb(cmbResidents, True, True, "RESIDENT", Nothing)
     End Sub
 
     Private Sub btnFindPS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindPS.Click
-        REFRESH.FindInCmb(cmbPS, False, False, "", Nothing)
+        ELSANOR.REFRESH.FindInCmb(cmbPS, False, False, "", Nothing)
     End Sub
 
     ''' <summary>

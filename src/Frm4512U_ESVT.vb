@@ -1128,13 +1128,13 @@ Public Class Frm4512U_ESVT
 
     Private Sub btnFindResident_Click(sender As Object, e As EventArgs) Handles btnFindResident.Click
 
-        Call REFRESH.FindInCmb(cmbResidents, True, True, "RESIDENT", Nothing)
+        Call ELSANOR.REFRESH.FindInCmb(cmbResidents, True, True, "RESIDENT", Nothing)
 
     End Sub
 
     Private Sub btnFindPS_Click(sender As Object, e As EventArgs) Handles btnFindPS.Click
 
-        Call REFRESH.FindInCmb(cmbPS, False, False, "", Nothing)
+        Call ELSANOR.REFRESH.FindInCmb(cmbPS, False, False, "", Nothing)
 
     End Sub
 

@@ -120,7 +120,7 @@ Public Class Frm665DetailsCalc
     End Sub
 
     Private Sub btnFindPS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindPS.Click
-        Call REFRESH.FindInCmb(CObj(cmbPS), False, False, "", Nothing)
+        Call ELSANOR.REFRESH.FindInCmb(CObj(cmbPS), False, False, "", Nothing)
     End Sub
 
     Private Sub cmbVALW_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbVALW.LostFocus

@@ -1025,7 +1025,7 @@ ExitSub:
 
     Private Sub btnFindResident_Click(ByVal sender As Object, _
                                     ByVal e As System.EventArgs) Handles btnFindResident.Click
-        REFRESH.FindInCmb(CType(cmbResidents, Object), True, True, "RESIDENT", Nothing)
+        ELSANOR.REFRESH.FindInCmb(CType(cmbResidents, Object), True, True, "RESIDENT", Nothing)
     End Sub
 
     Private Sub btnFillNAMEB_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnFillNAMEB.Click

@@ -69,13 +69,13 @@ Partial Public Class FrmDBValOper
 
             Try
                 If StrToDouble(oXL.Version.Trim) >= 12 Then
-                    ExcelExt = "xlsx"
+                    VK.ExcelExt = "xlsx"
                 End If
             Catch ex As Exception
-                ExcelExt = "xls"
+                VK.ExcelExt = "xls"
             End Try
 
-            If ExcelExt = "xls" Then
+            If VK.ExcelExt = "xls" Then
                 If RowCount <= 65536 Then
                     'OK
                 Else

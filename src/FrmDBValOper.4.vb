@@ -56,14 +56,14 @@ Partial Public Class FrmDBValOper
             ' Each check stops at the first failure and returns focus to the path box.
             If tbPathToDOC.Text.Trim.Length = 0 Then
                 Beep()
-                MsgBox("Введите полный путь и имя " & ExcelExt.ToUpper & "-файла.", MsgBoxStyle.Exclamation, Me.Text)
+                MsgBox("Введите полный путь и имя " & VK.ExcelExt.ToUpper & "-файла.", MsgBoxStyle.Exclamation, Me.Text)
                 tbPathToDOC.Focus()
                 Return False
             End If
             'Проверка наличия расширения у файла
-            If Path.GetExtension(tbPathToDOC.Text.Trim).Trim.ToUpper <> "." & ExcelExt.ToUpper Then
+            If Path.GetExtension(tbPathToDOC.Text.Trim).Trim.ToUpper <> "." & VK.ExcelExt.ToUpper Then
                 Beep()
-                MsgBox("Укажите файл в формате *." & ExcelExt.ToUpper, MsgBoxStyle.Exclamation, Me.Text)
+                MsgBox("Укажите файл в формате *." & VK.ExcelExt.ToUpper, MsgBoxStyle.Exclamation, Me.Text)
                 tbPathToDOC.Focus()
                 Return False
             End If
@@ -72,7 +72,7 @@ Partial Public Class FrmDBValOper
             ' A bare file name with no folder gives an empty directory part and is rejected.
             If sPath.Trim.Length = 0 Then
                 Beep()
-                MsgBox("Укажите полный путь к " & ExcelExt.ToUpper & "-файлу.", MsgBoxStyle.Exclamation, Me.Text)
+                MsgBox("Укажите полный путь к " & VK.ExcelExt.ToUpper & "-файлу.", MsgBoxStyle.Exclamation, Me.Text)
                 tbPathToDOC.Focus()
                 Return False
             End If
@@ -98,7 +98,7 @@ Partial Public Class FrmDBValOper
             End If
         Catch ex As Exception
             Beep()
-            MsgBox("Недопустимый полный путь к " & ExcelExt.ToUpper & "-файлу.", MsgBoxStyle.Exclamation, Me.Text)
+            MsgBox("Недопустимый полный путь к " & VK.ExcelExt.ToUpper & "-файлу.", MsgBoxStyle.Exclamation, Me.Text)
             tbPathToDOC.Focus()
             Return False
         End Try

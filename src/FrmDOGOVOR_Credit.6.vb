@@ -680,7 +680,7 @@ Partial Public Class FrmDOGOVOR_Credit
     End Sub
 
     Private Sub btnFindInPart1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindInPart1.Click
-        REFRESH.FindInCmb(cmbListInPartner, True, False, "", Nothing)
+        ELSANOR.REFRESH.FindInCmb(cmbListInPartner, True, False, "", Nothing)
     End Sub
 
     Private Sub cmbIN_PART_BANKS_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbIN_PART_BANKS.SelectedIndexChanged
@@ -720,7 +720,7 @@ Partial Public Class FrmDOGOVOR_Credit
     End Sub
 
     Private Sub btnFindInPartBank_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindInPartBank.Click
-        REFRESH.FindInCmb(cmbIN_PART_BANKS, True, False, "", Nothing)
+        ELSANOR.REFRESH.FindInCmb(cmbIN_PART_BANKS, True, False, "", Nothing)
     End Sub
 
     Private Sub chkCHECK_321P_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles chkCHECK_321P.KeyDown

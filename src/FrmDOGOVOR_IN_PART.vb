@@ -112,7 +112,7 @@ Partial Public Class FrmDOGOVOR_IN_PART
     End Function
 
     Private Sub btnFindIN_PART_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindIN_PART.Click
-        REFRESH.FindInCmb((cmbIN_PART), True, False, "", Nothing)
+        ELSANOR.REFRESH.FindInCmb((cmbIN_PART), True, False, "", Nothing)
     End Sub
 
     Private Sub btnAddIN_PART_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddIN_PART.Click

@@ -250,7 +250,7 @@ Public Class FrmDOGOVOR_ZADOL
 
     Private Sub btnFindResident_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnFindResident.Click
         '===============================================================================================================
-        REFRESH.FindInCmb(cmbResidents, True, True, "RESIDENT", Nothing)
+        ELSANOR.REFRESH.FindInCmb(cmbResidents, True, True, "RESIDENT", Nothing)
         '===============================================================================================================
     End Sub
 
@@ -516,7 +516,7 @@ Public Class FrmDOGOVOR_ZADOL
     End Sub
 
     Private Sub btnFindG_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnFindG.Click
-        REFRESH.FindInCmb(cmbGroups, False, False, "", Nothing)
+        ELSANOR.REFRESH.FindInCmb(cmbGroups, False, False, "", Nothing)
     End Sub
 
     Private Sub btnFindDogovor_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnFindDogovor.EnabledChanged

@@ -37,15 +37,15 @@ Partial Public Class FrmDT_LOAD_REPORT
 			' or parsing it throws, the catch falls back to xls.
 			If StrToDouble(objApp.Version.Trim) >= 12 Then
 				'Microsoft Office 2007+
-				ExcelExt = "xlsx"
+				VK.ExcelExt = "xlsx"
 			End If
 		Catch ex As Exception
-			ExcelExt = "xls"
+			VK.ExcelExt = "xls"
 		End Try
 
 		' An xls sheet holds at most 65,536 rows, so a larger result is refused before any data is
 		' copied.
-		If ExcelExt = "xls" AndAlso header_rows > 65536 Then
+		If VK.ExcelExt = "xls" AndAlso header_rows > 65536 Then
 			'если тип файла - старый Excel (xls), то проверяем количество строк
 			BCCAS.Message.Information("Количество строк, возвращенных запросом, превышает 65 536." & vbNewLine & "MS Excel имеет ограничение - не более 65 536 строк." & vbNewLine & "Укажите дополнительные условия для уменьшения количества строк, возвращаемых запросом.", Text)
 			Exit Sub

@@ -102,11 +102,11 @@ Public Class FrmMassRecommendtoTransfer4512U
     End Sub
 
     Private Sub btnFindGroup_Click(sender As Object, e As EventArgs) Handles btnFindGroup.Click
-        REFRESH.FindInCmb(cmbGroups, False, False, "", Nothing)
+        ELSANOR.REFRESH.FindInCmb(cmbGroups, False, False, "", Nothing)
     End Sub
 
     Private Sub btnFindResident_Click(sender As Object, e As EventArgs) Handles btnFindResident.Click
-        REFRESH.FindInCmb(cmbResidents, True, True, "RESIDENT", Nothing)
+        ELSANOR.REFRESH.FindInCmb(cmbResidents, True, True, "RESIDENT", Nothing)
     End Sub
 
     Private Sub tbD_REC_SEND_TextChanged(sender As Object, e As EventArgs) Handles tbD_REC_SEND.TextChanged

@@ -535,11 +535,11 @@ Public Class FrmMoveDogovor
     End Sub
 
     Private Sub btnFindResident_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindResident.Click
-        REFRESH.FindInCmb(cmbResident, True, False, "RESIDENT", Nothing)
+        ELSANOR.REFRESH.FindInCmb(cmbResident, True, False, "RESIDENT", Nothing)
     End Sub
 
     Private Sub btnFindGroup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindGroup.Click
-        REFRESH.FindInCmb(cmbGroup, False, False, "", Nothing)
+        ELSANOR.REFRESH.FindInCmb(cmbGroup, False, False, "", Nothing)
     End Sub
 
     Private Sub cmbGroup_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbGroup.SelectedIndexChanged

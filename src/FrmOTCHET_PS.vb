@@ -661,7 +661,7 @@ Public Class FrmOTCHET_PS
     End Sub
 
     Private Sub btnFindResident_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindResident.Click
-        REFRESH.FindInCmb(Me.cmbResidents, True, True, "RESIDENT", Nothing)
+        ELSANOR.REFRESH.FindInCmb(Me.cmbResidents, True, True, "RESIDENT", Nothing)
     End Sub
 
     Private Sub TxtDPereof_C_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtDPereof_C.KeyDown
@@ -959,7 +959,7 @@ Public Class FrmOTCHET_PS
     End Sub
 
     Private Sub btnFindG_Click(sender As System.Object, e As System.EventArgs) Handles btnFindG.Click
-        REFRESH.FindInCmb(Me.cmbGroups, False, False, "", Nothing)
+        ELSANOR.REFRESH.FindInCmb(Me.cmbGroups, False, False, "", Nothing)
     End Sub
 
     Private Sub cmbO_CLOSE_TextChanged(sender As Object, e As EventArgs) Handles cmbO_CLOSE.TextChanged

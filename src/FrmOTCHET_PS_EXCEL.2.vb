@@ -81,14 +81,14 @@ Partial Public Class FrmOTCHET_PS_EXCEL
                     ' Version 12.0 or above selects xlsx. An unreadable version selects xls. A
                     ' lower version leaves ExcelExt as it was before this call.
                     If StrToDouble(appExcel.Version.Trim) >= 12.0 Then
-                        ExcelExt = "xlsx"
+                        VK.ExcelExt = "xlsx"
                     End If
                 Catch exp As Exception
-                    ExcelExt = "xls"
+                    VK.ExcelExt = "xls"
                 End Try
                 ' The xls format holds at most 65536 rows, so larger results stop here before any
                 ' sheet is built.
-                If ExcelExt = "xls" AndAlso x > 65536 Then
+                If VK.ExcelExt = "xls" AndAlso x > 65536 Then
                     DS.Reset()
                     DS.Clear()
                     BCCAS.Message.Information("Количество строк, возвращенных запросом, превышает 65 536." & vbCrLf & "MS Excel имеет ограничение - не более 65 536 строк." & vbCrLf & "Укажите дополнительные условия для уменьшения количества строк, возвращаемых запросом.", Me.Text)

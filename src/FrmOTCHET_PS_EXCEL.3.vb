@@ -87,12 +87,12 @@ Partial Public Class FrmOTCHET_PS_EXCEL
             ' Excel 12 (2007)
             Try
                 If StrToDouble(oExcel.Version.Trim()) >= 12 Then
-                    ExcelExt = "xlsx"
+                    VK.ExcelExt = "xlsx"
                 End If
             Catch e2 As Exception
-                ExcelExt = "xls"
+                VK.ExcelExt = "xls"
             End Try
-            If ExcelExt = "xls" Then
+            If VK.ExcelExt = "xls" Then
                 If xRowMAX > 65536 Then
                     DS_local.Reset()
                     DS_local.Clear()

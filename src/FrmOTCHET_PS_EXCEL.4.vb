@@ -109,13 +109,13 @@ Partial Public Class FrmOTCHET_PS_EXCEL
                 ' Excel 12 and later get xlsx. If the version cannot be read or parsed, xls is
                 ' used.
                 If StrToDouble(Excel.Version.Trim) >= 12.0 Then
-                    ExcelExt = "xlsx"
+                    VK.ExcelExt = "xlsx"
                 End If
             Catch exp As System.Exception
-                ExcelExt = "xls"
+                VK.ExcelExt = "xls"
             End Try
 
-            If ExcelExt = "xls" Then
+            If VK.ExcelExt = "xls" Then
                 ' The xls format holds at most 65,536 rows per sheet.
                 If rowCount > 65536 Then
                     adoDataBase.Reset()

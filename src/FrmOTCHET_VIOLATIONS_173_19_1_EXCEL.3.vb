@@ -155,13 +155,13 @@ Partial Public Class FrmOTCHET_VIOLATIONS_173_19_1_EXCEL
                 ' Excel 12 and later gets "xlsx". A version below 12 leaves ExcelExt as it was;
                 ' only a version string that fails to convert sets "xls" here.
                 If StrToDouble(oExcel.Version.Trim) >= 12 Then
-                    ExcelExt = "xlsx"
+                    VK.ExcelExt = "xlsx"
                 End If
             Catch exs As Exception
-                ExcelExt = "xls"
+                VK.ExcelExt = "xls"
             End Try
 
-            If ExcelExt = "xls" Then
+            If VK.ExcelExt = "xls" Then
                 ' An .xls sheet holds at most 65,536 rows. The count covers contracts, violations
                 ' and documents together, since each takes one sheet row.
                 If Rec_Count > 65536 Then

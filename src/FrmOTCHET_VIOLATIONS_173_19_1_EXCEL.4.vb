@@ -143,13 +143,13 @@ Partial Public Class FrmOTCHET_VIOLATIONS_173_19_1_EXCEL
                 ' is assumed, and the row limit below then applies.
                 Try
                     If StrToDouble(xlsapp.Version.Trim) >= 12.0 Then
-                        ExcelExt = "xlsx"
+                        VK.ExcelExt = "xlsx"
                     End If
                 Catch ex As Exception
-                    ExcelExt = "xls"
+                    VK.ExcelExt = "xls"
                 End Try
 
-                If ExcelExt = "xls" Then
+                If VK.ExcelExt = "xls" Then
                     ' The 65,536-row ceiling is checked only for the xls format.
                     If iCntRecordList > 65536 Then
                         ' Drops the loaded rows before leaving, since no sheet will be written.

@@ -1045,11 +1045,11 @@ Partial Class FrmOTСHET_OPLATA_2
     End Sub
 
     Private Sub btnFindResident_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindResident.Click
-        REFRESH.FindInCmb(Me.cmbResidents, True, True, "RESIDENT", Nothing)
+        ELSANOR.REFRESH.FindInCmb(Me.cmbResidents, True, True, "RESIDENT", Nothing)
     End Sub
 
     Private Sub btnFindPS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindPS.Click
-        REFRESH.FindInCmb(Me.cmbPS, False, False, "", Nothing)
+        ELSANOR.REFRESH.FindInCmb(Me.cmbPS, False, False, "", Nothing)
     End Sub
 
     Private Sub cmbKODS_IN_BANK_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbKODS_IN_BANK.SelectedIndexChanged
@@ -1148,7 +1148,7 @@ Partial Class FrmOTСHET_OPLATA_2
     End Sub
 
     Private Sub btnFindDogovor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindDogovor.Click
-        REFRESH.FindInCmb(Me.cmbDOGOVOR, False, False, "", Nothing)
+        ELSANOR.REFRESH.FindInCmb(Me.cmbDOGOVOR, False, False, "", Nothing)
     End Sub
 
     Private Sub cmbPS_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbPS.SelectedIndexChanged
@@ -1332,7 +1332,7 @@ Partial Class FrmOTСHET_OPLATA_2
     End Sub
 
     Private Sub btnFindG_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindG.Click
-        REFRESH.FindInCmb(Me.cmbGroups, False, False, "", Nothing)
+        ELSANOR.REFRESH.FindInCmb(Me.cmbGroups, False, False, "", Nothing)
     End Sub
 
     Private Sub rbtnNoBankUK_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles rbtnNoBankUK.KeyDown

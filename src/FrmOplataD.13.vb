@@ -56,23 +56,23 @@ Partial Public Class FrmOplataD
     End Sub
 
     Private Sub btnFindSchet_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnFindSchet.Click
-        REFRESH.FindInCmb(cmbNumSchet, True, False, "", Nothing)
+        ELSANOR.REFRESH.FindInCmb(cmbNumSchet, True, False, "", Nothing)
     End Sub
 
     Private Sub btnZarubezhSchet_Find_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnZarubezhSchet_Find.Click
-        REFRESH.FindInCmb(cmbZARUBEZH_SCHET, True, False, "", Nothing)
+        ELSANOR.REFRESH.FindInCmb(cmbZARUBEZH_SCHET, True, False, "", Nothing)
     End Sub
 
     Private Sub btnFindInPartner_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnFindInPartner.Click
-        REFRESH.FindInCmb(cmbListInPartner, True, False, "", Nothing)
+        ELSANOR.REFRESH.FindInCmb(cmbListInPartner, True, False, "", Nothing)
     End Sub
 
     Private Sub btnFindInPartBank_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnFindInPartBank.Click
-        REFRESH.FindInCmb(cmbIN_PART_BANK, True, False, "", Nothing)
+        ELSANOR.REFRESH.FindInCmb(cmbIN_PART_BANK, True, False, "", Nothing)
     End Sub
 
     Private Sub btnFindThirdParty_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnFindThirdParty.Click
-        REFRESH.FindInCmb(cmbTHIRD_PARTY, True, False, "", Nothing)
+        ELSANOR.REFRESH.FindInCmb(cmbTHIRD_PARTY, True, False, "", Nothing)
     End Sub
 
     Private Sub BtnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnExit.Click

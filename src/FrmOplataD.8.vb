@@ -332,7 +332,7 @@ Partial Public Class FrmOplataD
             SetEnadledcmbTYPE_99010()
             FIELDS_FIRST_ENABLED()
             ' The mode is "ADD" only while inserting; every other action passes "EDIT".
-            AutoFillFields(IIf(_userOperation = Action.Insert, "ADD", "EDIT"), "VID_USLUG", GLOBAL.blnTunerOplataDAutoFillVID_USLUG)
+            AutoFillFields(IIf(_userOperation = Action.Insert, "ADD", "EDIT"), "VID_USLUG", [GLOBAL].blnTunerOplataDAutoFillVID_USLUG)
         Else
             cmbTYPE.SelectedIndex = -1
             cmbTYPE.Enabled = False
@@ -372,63 +372,63 @@ Partial Public Class FrmOplataD
     Private Function CheckControlMsg(ByVal Mode As String) As Boolean
         Dim blnRes As Boolean = True
 
-        ControlMsg(Mode, "CHECK_F2_R62_G3_DATE_PS", GLOBAL.blnTunerOplataDViewMsgCHECK_F2_R62_G3_DATE_PS, blnRes)
+        ControlMsg(Mode, "CHECK_F2_R62_G3_DATE_PS", [GLOBAL].blnTunerOplataDViewMsgCHECK_F2_R62_G3_DATE_PS, blnRes)
 
         If blnRes = False Then
             Me.tbD_REFER.Focus()
             Return blnRes
         End If
 
-        ControlMsg(Mode, "CHECK_D_END_PS", GLOBAL.blnTunerOplataDViewMsgCHECK_D_END_PS, blnRes)
+        ControlMsg(Mode, "CHECK_D_END_PS", [GLOBAL].blnTunerOplataDViewMsgCHECK_D_END_PS, blnRes)
 
         If blnRes = False Then
             Me.tbD_REFER.Focus()
             Return blnRes
         End If
 
-        ControlMsg(Mode, "CHECK_D_CLOSE_PS", GLOBAL.blnTunerOplataDViewMsgCHECK_D_CLOSE_PS, blnRes)
+        ControlMsg(Mode, "CHECK_D_CLOSE_PS", [GLOBAL].blnTunerOplataDViewMsgCHECK_D_CLOSE_PS, blnRes)
 
         If blnRes = False Then
             Me.tbD_REFER.Focus()
             Return blnRes
         End If
 
-        ControlMsg(Mode, "CHECK_SUMK_PS", GLOBAL.blnTunerOplataDViewMsgCHECK_SUMK_PS, blnRes)
+        ControlMsg(Mode, "CHECK_SUMK_PS", [GLOBAL].blnTunerOplataDViewMsgCHECK_SUMK_PS, blnRes)
 
         If blnRes = False Then
             Me.tbSUMK.Focus()
             Return blnRes
         End If
 
-        ControlMsg(Mode, "CHECK_SUM_LIMIT", GLOBAL.blnTunerOplataDViewMsgCHECK_SUM_LIMIT, blnRes)
+        ControlMsg(Mode, "CHECK_SUM_LIMIT", [GLOBAL].blnTunerOplataDViewMsgCHECK_SUM_LIMIT, blnRes)
 
         If blnRes = False Then
             Me.tbSUMK.Focus()
             Return blnRes
         End If
 
-        ControlMsg(Mode, "CHECK_TYPE_SCHET", GLOBAL.blnTunerOplataDViewMsgCHECK_TYPE_SCHET, blnRes)
+        ControlMsg(Mode, "CHECK_TYPE_SCHET", [GLOBAL].blnTunerOplataDViewMsgCHECK_TYPE_SCHET, blnRes)
 
         If blnRes = False Then
             Me.cmbNumSchet.Focus()
             Return blnRes
         End If
 
-        ControlMsg(Mode, "CHECK_DIR_and_KODOP", GLOBAL.blnTunerOplataDViewMsgCHECK_DIR_and_KODOP, blnRes)
+        ControlMsg(Mode, "CHECK_DIR_and_KODOP", [GLOBAL].blnTunerOplataDViewMsgCHECK_DIR_and_KODOP, blnRes)
 
         If blnRes = False Then
             Me.cmbDIRECTION.Focus()
             Return blnRes
         End If
 
-        ControlMsg(Mode, "CHECK_D_PS", GLOBAL.blnTunerOplataDViewMsgCHECK_D_PS, blnRes)
+        ControlMsg(Mode, "CHECK_D_PS", [GLOBAL].blnTunerOplataDViewMsgCHECK_D_PS, blnRes)
 
         If blnRes = False Then
             Me.tbD_REFER.Focus()
             Return blnRes
         End If
 
-        ControlMsg(Mode, "KONTR_SROK", GLOBAL.blnTunerOplataDViewMsgKONTR_SROK, blnRes)
+        ControlMsg(Mode, "KONTR_SROK", [GLOBAL].blnTunerOplataDViewMsgKONTR_SROK, blnRes)
 
         If blnRes = False Then
             ' The tab is selected first because Focus has no effect on a control that sits on a
@@ -438,7 +438,7 @@ Partial Public Class FrmOplataD
             Return blnRes
         End If
 
-        ControlMsg(Mode, "IN_PART_BANK", GLOBAL.blnTunerOplataDViewMsgIN_PART_BANK, blnRes)
+        ControlMsg(Mode, "IN_PART_BANK", [GLOBAL].blnTunerOplataDViewMsgIN_PART_BANK, blnRes)
 
         If blnRes = False Then
             tabOPLATA_D.SelectedTab = tabIN_PART
@@ -446,35 +446,35 @@ Partial Public Class FrmOplataD
             Return blnRes
         End If
 
-        ControlMsg(Mode, "CHECK_CUR_MONTH", GLOBAL.blnTunerOplataDViewMsgCHECK_CUR_MONTH, blnRes)
+        ControlMsg(Mode, "CHECK_CUR_MONTH", [GLOBAL].blnTunerOplataDViewMsgCHECK_CUR_MONTH, blnRes)
 
         If blnRes = False Then
             Me.tbD_REFER.Focus()
             Return blnRes
         End If
 
-        ControlMsg(Mode, "CHECK_00000", GLOBAL.blnTunerOplataDViewMsgCHECK_00000, blnRes)
+        ControlMsg(Mode, "CHECK_00000", [GLOBAL].blnTunerOplataDViewMsgCHECK_00000, blnRes)
 
         If blnRes = False Then
             Me.cmbKODOP.Focus()
             Return blnRes
         End If
 
-        ControlMsg(Mode, "CHECK_D_SPR_PRED", GLOBAL.blnTunerOplataDViewMsgCHECK_D_SPR_PRED, blnRes)
+        ControlMsg(Mode, "CHECK_D_SPR_PRED", [GLOBAL].blnTunerOplataDViewMsgCHECK_D_SPR_PRED, blnRes)
 
         If blnRes = False Then
             Me.tbD_SPR_PRED.Focus()
             Return blnRes
         End If
 
-        ControlMsg(Mode, "CHECK_D_ACCEPT", GLOBAL.blnTunerOplataDViewMsgCHECK_D_ACCEPT, blnRes)
+        ControlMsg(Mode, "CHECK_D_ACCEPT", [GLOBAL].blnTunerOplataDViewMsgCHECK_D_ACCEPT, blnRes)
 
         If blnRes = False Then
             Me.tbD_ACCEPT.Focus()
             Return blnRes
         End If
 
-        ControlMsg(Mode, "CHECK_402", GLOBAL.blnTunerOplataDViewMsgCHECK_402, blnRes)
+        ControlMsg(Mode, "CHECK_402", [GLOBAL].blnTunerOplataDViewMsgCHECK_402, blnRes)
 
         If blnRes = False Then
             Me.tbD_ACCEPT.Focus()

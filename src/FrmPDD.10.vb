@@ -259,7 +259,7 @@ Partial Public Class FrmPDD
     End Sub
 
     Private Sub btnFindPS_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnFindPS.Click
-        REFRESH.FindInCmb(CObj(cmbPS), False, False, "", Nothing)
+        ELSANOR.REFRESH.FindInCmb(CObj(cmbPS), False, False, "", Nothing)
     End Sub
 
     Private Sub cmbPS_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbPS.Validated

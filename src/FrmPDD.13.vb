@@ -239,7 +239,7 @@ Partial Public Class FrmPDD
     ''' Поиск нужной записи в комбобоксе Представитель стороннего лица
     ''' </summary>
     Private Sub btnFindThirdParty_Click(sender As Object, e As EventArgs) Handles btnFindThirdParty.Click
-        REFRESH.FindInCmb(cmbTHIRD_PARTY, True, False, "", Nothing)
+        ELSANOR.REFRESH.FindInCmb(cmbTHIRD_PARTY, True, False, "", Nothing)
     End Sub
 
     ''' <summary>

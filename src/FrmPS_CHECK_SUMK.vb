@@ -286,7 +286,7 @@ Public Class FrmPS_CHECK_SUMK
             da.SelectCommand.CommandTimeout = gCommandTimeout
             da.Fill(Ds)
             If Ds.Tables(0).Rows.Count() > 0 Then
-                Dim FileName As String = SpecialDirectory.CreateTempFile("Превышение суммы." & ExcelExt)
+                Dim FileName As String = SpecialDirectory.CreateTempFile("Превышение суммы." & VK.ExcelExt)
                 ' An empty file name ends the export without a message.
                 If FileName.Length = 0 Then Exit Sub
                 VK.ExportToExcel(Ds, True, FileName, True)

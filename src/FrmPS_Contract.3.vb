@@ -72,7 +72,7 @@ Partial Public Class FrmPS_Contract
 
             Me.tbInPartner.Text = ""
 
-            If GLOBAL.ABN_FLAG_ADD_PS Then
+            If [GLOBAL].ABN_FLAG_ADD_PS Then
                 FillFields_ABN()
             End If
         Else

@@ -46,13 +46,13 @@ Partial Public Class FrmPS_SALDO
             Try
                 ' Version 12 and above is taken as the xlsx format. If reading or parsing the
                 ' version throws, the legacy xls format is assumed.
-                If StrToDouble(m_excel.Version.Trim) >= 12 Then ExcelExt = "xlsx"
+                If StrToDouble(m_excel.Version.Trim) >= 12 Then VK.ExcelExt = "xlsx"
             Catch ex As Exception
-                ExcelExt = "xls"
+                VK.ExcelExt = "xls"
             End Try
             ' The legacy format is limited to 65,536 rows per sheet, so larger results are refused
             ' before any workbook is created.
-            If ExcelExt = "xls" AndAlso Row_max > 65536 Then
+            If VK.ExcelExt = "xls" AndAlso Row_max > 65536 Then
                 SOLTENOR.Message.Information("Количество строк, возвращенных запросом, превышает 65 536." & vbCrLf & "MS Excel имеет ограничение - не более 65 536 строк.", "Укажите дополнительные условия для уменьшения количества строк, возвращаемых запросом.", Me.Text)
                 Exit Sub
             End If

@@ -151,6 +151,6 @@ Partial Public Class FrmPS_SALDO
     End Sub
 
     Private Sub btnFindG_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindG.Click
-        REFRESH.FindInCmb(cmbGroups, False, False, "", Nothing)
+        ELSANOR.REFRESH.FindInCmb(cmbGroups, False, False, "", Nothing)
     End Sub
 End Class

@@ -1783,7 +1783,7 @@ Public Class FrmPerenosKl_to_Kl
 
     Private Sub btnFindResident_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnFindResident.Click
 
-        Call REFRESH.FindInCmb(cmbResidentTo, True, True, "RESIDENT", Nothing)
+        Call ELSANOR.REFRESH.FindInCmb(cmbResidentTo, True, True, "RESIDENT", Nothing)
 
     End Sub
 

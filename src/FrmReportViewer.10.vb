@@ -298,9 +298,9 @@ Partial Public Class FrmReportViewer
 
                 Select Case ExportFormat.ToUpper
                     Case "XLS"
-                        ExportExt = "." & ExcelExt
+                        ExportExt = "." & VK.ExcelExt
                         '' если не выбран шаблон excel, то сохраняем в старом формате
-                        ExportTypeFormat = If(ExcelExt = "xlsx", ExportFormatType.ExcelWorkbook, ExportFormatType.Excel)
+                        ExportTypeFormat = If(VK.ExcelExt = "xlsx", ExportFormatType.ExcelWorkbook, ExportFormatType.Excel)
                     Case "PDF"
                         '' пробуем как pdf отправить
                         ExportExt = ".pdf"

@@ -240,8 +240,8 @@ Partial Public Class FrmReportViewer
                     ' Each branch sets an extension and a matching format code together. Any
                     ' unrecognised format falls back to .doc.
                     Case "XLS"
-                        ext = "." + ExcelExt
-                        fformat = IIf(ExcelExt = "xlsx", 16, 4)
+                        ext = "." + VK.ExcelExt
+                        fformat = IIf(VK.ExcelExt = "xlsx", 16, 4)
                     Case "PDF"
                         ext = ".pdf"
                         fformat = 5

@@ -271,10 +271,10 @@ Partial Public Class FrmReportViewer
                 Dim ext As String, i As Integer
                 Select Case ExportFormat.ToUpper()
                     Case "XLS"
-                        ext = "." & ExcelExt
+                        ext = "." & VK.ExcelExt
                         ' ExcelExt picks both the file extension and the export format number, so
                         ' the two stay paired.
-                        i = If(ExcelExt = "xlsx", 16, 4)
+                        i = If(VK.ExcelExt = "xlsx", 16, 4)
                     Case "PDF"
                         ext = ".pdf"
                         i = 5

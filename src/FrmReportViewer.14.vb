@@ -149,46 +149,46 @@ Partial Public Class FrmReportViewer
         Next
 
         ' ----------------------- Получаем путь к лого и ЭП
-        cryVBK.SetParameterValue("FIO", GLOBAL.sFIOVBK.Trim)
-        cryVBK.SetParameterValue("DOL", GLOBAL.sDOLVBK.Trim)
-        cryVBK.SetParameterValue("@PRINT_NPS", GLOBAL.blnPrint_N_PS)
-        cryVBK.SetParameterValue("@PRINT_NPAGE", GLOBAL.blnPrint_N_Page)
-        cryVBK.SetParameterValue("@PRINT_TELEX", GLOBAL.blnPrint_TELEX)
-        cryVBK.SetParameterValue("PRINT_GR31_N_DOPSOGL", GLOBAL.blnPrint_GR31VBK_N_DOPSOGL)
+        cryVBK.SetParameterValue("FIO", [GLOBAL].sFIOVBK.Trim)
+        cryVBK.SetParameterValue("DOL", [GLOBAL].sDOLVBK.Trim)
+        cryVBK.SetParameterValue("@PRINT_NPS", [GLOBAL].blnPrint_N_PS)
+        cryVBK.SetParameterValue("@PRINT_NPAGE", [GLOBAL].blnPrint_N_Page)
+        cryVBK.SetParameterValue("@PRINT_TELEX", [GLOBAL].blnPrint_TELEX)
+        cryVBK.SetParameterValue("PRINT_GR31_N_DOPSOGL", [GLOBAL].blnPrint_GR31VBK_N_DOPSOGL)
         ' "And" does not short-circuit, so File.Exists always runs. An empty path tells the report
         ' to show no logo, both when the logo flag is blank and when the file is missing.
-        cryVBK.SetParameterValue("PATH_LOG", IIf(System.IO.File.Exists(GLOBAL.gPath_LOGO_VBK) And (GLOBAL.gPR_LOGO_VBK.Trim.Length > 0), GLOBAL.gPath_LOGO_VBK, ""))
+        cryVBK.SetParameterValue("PATH_LOG", IIf(System.IO.File.Exists([GLOBAL].gPath_LOGO_VBK) And ([GLOBAL].gPR_LOGO_VBK.Trim.Length > 0), [GLOBAL].gPath_LOGO_VBK, ""))
 
         Dim sPATH_EP As String = ""
         ' Without the electronic-signature flag the path stays empty and the report shows no
         ' signature image.
-        If GLOBAL.gPR_EP_VBK.Trim.Length > 0 Then sPATH_EP = VK.CheckAndGetgPath_EP("VBK", RESIDENT_ID, PS_ID, "", "")
+        If [GLOBAL].gPR_EP_VBK.Trim.Length > 0 Then sPATH_EP = VK.CheckAndGetgPath_EP("VBK", RESIDENT_ID, PS_ID, "", "")
         cryVBK.SetParameterValue("PATH_EP", sPATH_EP)
         ' ----------------------------------------------
         Dim sDATA As String = Format(Common.gBaseDate, "dd.MM.yyyy")
         ' The stored date replaces the base date only when signature printing is on and the stored
         ' value is not blank. It is reparsed with the same "dd.MM.yyyy" pattern, so it must be
         ' kept in that form.
-        If GLOBAL.blnPrint_Podpis_VBK And (GLOBAL.sDATEVBK.Trim.Length > 0) Then sDATA = GLOBAL.sDATEVBK.Trim
+        If [GLOBAL].blnPrint_Podpis_VBK And ([GLOBAL].sDATEVBK.Trim.Length > 0) Then sDATA = [GLOBAL].sDATEVBK.Trim
 
         cryVBK.SetParameterValue("DATE", BCCAS.Convert.Date.FromString(sDATA, "dd.MM.yyyy"))
 
         ' ----------------------- Масштабирование подписей и то,что они не двигаются местами
-        If GLOBAL.gPR_EP_VBK.Trim.Length > 0 Then
+        If [GLOBAL].gPR_EP_VBK.Trim.Length > 0 Then
             Dim gObjPictureVBK As CrystalDecisions.CrystalReports.Engine.ReportObject = cryVBK.PageFooterSection2.ReportObjects.Item("Picture4")
             VK.GetSizeForStamp(gObjPictureVBK, "VBK")
             ' When the setting is "1", the position from the report design is kept and only the
             ' size from GetSizeForStamp applies. Any other value moves the stamp to the stored top
             ' and left.
-            If GLOBAL.gPR_CUR_SET_VBK.Trim <> "1" Then
-                cryVBK.PageFooterSection2.ReportObjects.Item("Picture4").Top = GLOBAL.gTOP_VBK
-                cryVBK.PageFooterSection2.ReportObjects.Item("Picture4").Left = GLOBAL.gLEFT_VBK
+            If [GLOBAL].gPR_CUR_SET_VBK.Trim <> "1" Then
+                cryVBK.PageFooterSection2.ReportObjects.Item("Picture4").Top = [GLOBAL].gTOP_VBK
+                cryVBK.PageFooterSection2.ReportObjects.Item("Picture4").Left = [GLOBAL].gLEFT_VBK
             End If
 
             ' Hiding the hand-signature boxes, labels, name, post and date happens only when the
             ' electronic-signature flag is also set. With that flag empty these objects stay
             ' visible whatever this setting holds.
-            If (GLOBAL.gPR_NO_PODPIS_VBK.Trim.Length > 0) Then
+            If ([GLOBAL].gPR_NO_PODPIS_VBK.Trim.Length > 0) Then
                 cryVBK.PageFooterSection2.ReportObjects.Item("Box6").ObjectFormat.EnableSuppress = True
                 cryVBK.PageFooterSection2.ReportObjects.Item("Text3").ObjectFormat.EnableSuppress = True
                 cryVBK.PageFooterSection2.ReportObjects.Item("Text6").ObjectFormat.EnableSuppress = True
@@ -206,7 +206,7 @@ Partial Public Class FrmReportViewer
         ' This runs after the footer objects are edited, and when signature printing is off it
         ' hides the whole footer. The stamp placement and suppression above then have no visible
         ' effect.
-        If GLOBAL.blnPrint_Podpis_VBK = True Then
+        If [GLOBAL].blnPrint_Podpis_VBK = True Then
             cryVBK.PageFooterSection2.SectionFormat.EnableSuppress = False
         Else
             cryVBK.PageFooterSection2.SectionFormat.EnableSuppress = True
@@ -216,7 +216,7 @@ Partial Public Class FrmReportViewer
         ' The flag maps inversely onto the Crystal PrinterDuplex values: False gives 1 (Simplex,
         ' one-sided), True gives 0 (Default), which leaves sides to the printer's own setting
         ' rather than forcing duplex.
-        If GLOBAL.blnPrintDuplex = False Then
+        If [GLOBAL].blnPrintDuplex = False Then
             cryVBK.PrintOptions.PrinterDuplex = 1
         Else
             cryVBK.PrintOptions.PrinterDuplex = 0

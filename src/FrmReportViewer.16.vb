@@ -360,10 +360,10 @@ Print_VBK_CONTRAKT_117I:
                             ' written as "ps_1.pdf".
                             Select Case ExportFormat.ToUpper()
                                 Case "XLS"
-                                    Ext = "." & ExcelExt
+                                    Ext = "." & VK.ExcelExt
                                     ' An ExcelExt of "xlsx" selects the workbook format; any other
                                     ' value uses the older Excel export under that extension.
-                                    ExportType = If(ExcelExt = "xlsx", ExportFormatType.ExcelWorkbook, ExportFormatType.Excel)
+                                    ExportType = If(VK.ExcelExt = "xlsx", ExportFormatType.ExcelWorkbook, ExportFormatType.Excel)
                                 Case "PDF"
                                     Ext = ".pdf"
                                     ExportType = ExportFormatType.PortableDocFormat

@@ -297,10 +297,10 @@ Partial Public Class FrmReportViewer
                 ' Word .doc file.
                 Select Case ExportFormat.ToUpper
                     Case "XLS"
-                        FileEx = "." & ExcelExt
+                        FileEx = "." & VK.ExcelExt
                         ' An ExcelExt of "xlsx" gives a workbook. Any other value gives the older
                         ' Excel format with that extension.
-                        formatEx = If(ExcelExt = "xlsx", ExportFormatType.ExcelWorkbook, ExportFormatType.Excel)
+                        formatEx = If(VK.ExcelExt = "xlsx", ExportFormatType.ExcelWorkbook, ExportFormatType.Excel)
                     Case "PDF"
                         FileEx = ".pdf"
                         formatEx = ExportFormatType.PortableDocFormat

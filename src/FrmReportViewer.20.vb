@@ -166,11 +166,11 @@ Partial Public Class FrmReportViewer
                         ' "xlsx" and FileName "report" the file is "report.xlsx" in workbook
                         ' format. Any other ExcelExt, such as "xls", uses the older Excel format
                         ' with that extension.
-                        EXPORT = "." & ExcelExt
+                        EXPORT = "." & VK.ExcelExt
 
                         ' The comparison is case-sensitive, so "XLSX" selects the older Excel
                         ' format while still writing a ".XLSX" name.
-                        If ExcelExt = "xlsx" Then
+                        If VK.ExcelExt = "xlsx" Then
                             EXPORT_EXT = ExportFormatType.ExcelWorkbook
                         Else
                             EXPORT_EXT = ExportFormatType.Excel
@@ -365,9 +365,9 @@ Partial Public Class FrmReportViewer
                 ' Case-insensitive, and the default empty string selects Word.
                 Select Case ExportFormat.ToUpper
                     Case "XLS"
-                        EXPORT = "." & ExcelExt
+                        EXPORT = "." & VK.ExcelExt
 
-                        If ExcelExt = "xlsx" Then
+                        If VK.ExcelExt = "xlsx" Then
                             EXPORT_EXT = ExportFormatType.ExcelWorkbook
                         Else
                             EXPORT_EXT = ExportFormatType.Excel
@@ -530,10 +530,10 @@ Partial Public Class FrmReportViewer
                 ' file.
                 Select Case ExportFormat.ToUpper
                     Case "XLS"
-                        EXPORT = "." & ExcelExt
+                        EXPORT = "." & VK.ExcelExt
 
                         ' Only the exact lowercase "xlsx" selects workbook format.
-                        If ExcelExt = "xlsx" Then
+                        If VK.ExcelExt = "xlsx" Then
                             EXPORT_EXT = ExportFormatType.ExcelWorkbook
                         Else
                             EXPORT_EXT = ExportFormatType.Excel

@@ -54,7 +54,7 @@ Partial Public Class FrmReportViewer
         Dim gPath_EP_SVO As String = ""
         ' The stamp path is looked up only when gPR_EP_SVO is non-blank; otherwise PATH_EP
         ' receives an empty string.
-        If GLOBAL.gPR_EP_SVO.Trim.Length > 0 Then
+        If [GLOBAL].gPR_EP_SVO.Trim.Length > 0 Then
             gPath_EP_SVO = VK.CheckAndGetgPath_EP("SVO", RESIDENT_ID, "", "", SPR_ID)
         End If
 
@@ -76,13 +76,13 @@ Partial Public Class FrmReportViewer
 
         ' The logo path is passed only when the file exists and the logo flag is non-blank;
         ' otherwise the parameter is an empty string.
-        report.SetParameterValue("PATH_LOG", IIf(IO.File.Exists(GLOBAL.gPath_LOGO_SVO) And GLOBAL.gPR_LOGO_SVO.Trim.Length > 0, GLOBAL.gPath_LOGO_SVO, ""))
+        report.SetParameterValue("PATH_LOG", IIf(IO.File.Exists([GLOBAL].gPath_LOGO_SVO) And [GLOBAL].gPR_LOGO_SVO.Trim.Length > 0, [GLOBAL].gPath_LOGO_SVO, ""))
         ' When gSVO_Fill_D_ACCEPT is set, the report receives "*" as its PR_D_ACCEPT marker.
-        report.SetParameterValue("PR_D_ACCEPT", IIf(GLOBAL.gSVO_Fill_D_ACCEPT, "*", ""))
+        report.SetParameterValue("PR_D_ACCEPT", IIf([GLOBAL].gSVO_Fill_D_ACCEPT, "*", ""))
         report.SetParameterValue("PATH_EP", gPath_EP_SVO)
         ' The signatures section (Section5 here, Section7 in the old form) is printed only when
         ' blnPrint_Podpis_SPR_VO is set.
-        If GLOBAL.blnPrint_Podpis_SPR_VO Then
+        If [GLOBAL].blnPrint_Podpis_SPR_VO Then
             report.Section5.SectionFormat.EnableSuppress = False
         Else
             report.Section5.SectionFormat.EnableSuppress = True
@@ -91,7 +91,7 @@ Partial Public Class FrmReportViewer
         ' The stamp is placed inside the "Подписи" subreport opened from object "Subreport1" in
         ' Section5. Every object name used below must match the name in the report layout, so
         ' renaming an object in the designer breaks these lookups.
-        If GLOBAL.gPR_EP_SVO.Trim.Length > 0 Then
+        If [GLOBAL].gPR_EP_SVO.Trim.Length > 0 Then
             Dim rDoc As CrystalDecisions.CrystalReports.Engine.ReportDocument
             rDoc = report.Section5.ReportObjects.Item("Subreport1").OpenSubreport("Подписи")
             Dim objSTAMP As CrystalDecisions.CrystalReports.Engine.ReportObject
@@ -100,15 +100,15 @@ Partial Public Class FrmReportViewer
             ' when gPR_CUR_SET_SVO is not "1"; with "1" the layout's own Top and Left are kept.
             VK.GetSizeForStamp(objSTAMP, "SVO")
 
-            If GLOBAL.gPR_CUR_SET_SVO.Trim <> "1" Then
-                rDoc.ReportDefinition.ReportObjects("Picture4").Top = GLOBAL.gTOP_SVO
-                rDoc.ReportDefinition.ReportObjects("Picture4").Left = GLOBAL.gLEFT_SVO
+            If [GLOBAL].gPR_CUR_SET_SVO.Trim <> "1" Then
+                rDoc.ReportDefinition.ReportObjects("Picture4").Top = [GLOBAL].gTOP_SVO
+                rDoc.ReportDefinition.ReportObjects("Picture4").Left = [GLOBAL].gLEFT_SVO
 
 
             End If
             ' A non-blank gPR_NO_PODPIS_SVO hides these text and field objects in the signatures
             ' subreport, while Picture4 stays visible.
-            If GLOBAL.gPR_NO_PODPIS_SVO.Trim.Length > 0 Then
+            If [GLOBAL].gPR_NO_PODPIS_SVO.Trim.Length > 0 Then
                 rDoc.ReportDefinition.ReportObjects("Text3").ObjectFormat.EnableSuppress = True
                 rDoc.ReportDefinition.ReportObjects("Text6").ObjectFormat.EnableSuppress = True
                 rDoc.ReportDefinition.ReportObjects("Text40").ObjectFormat.EnableSuppress = True
@@ -154,10 +154,10 @@ Partial Public Class FrmReportViewer
                 Dim radio As Integer
                 Select Case punkt
                     Case "XLS"
-                        ext = "." + ExcelExt
+                        ext = "." + VK.ExcelExt
                         ' Only an ExcelExt of "xlsx" selects the workbook format; any other value
                         ' exports the legacy Excel format under that extension.
-                        If ExcelExt = "xlsx" Then
+                        If VK.ExcelExt = "xlsx" Then
                             radio = CrystalDecisions.[Shared].ExportFormatType.ExcelWorkbook
                         Else
                             radio = CrystalDecisions.[Shared].ExportFormatType.Excel
@@ -238,7 +238,7 @@ Partial Public Class FrmReportViewer
             End If
         Next
 
-        If GLOBAL.blnPrint_Podpis_SPR_VO Then
+        If [GLOBAL].blnPrint_Podpis_SPR_VO Then
             report.Section7.SectionFormat.EnableSuppress = False
         Else
             report.Section7.SectionFormat.EnableSuppress = True
@@ -246,7 +246,7 @@ Partial Public Class FrmReportViewer
 
         ' With blnPrintDuplex off, one-sided printing is forced. With it on, the printer's default
         ' duplex setting is used.
-        If Not GLOBAL.blnPrintDuplex Then
+        If Not [GLOBAL].blnPrintDuplex Then
             report.PrintOptions.PrinterDuplex = printDuplex.printSimplex 'Устанавливаем режим одностороней печати 
         Else
             report.PrintOptions.PrinterDuplex = printDuplex.printDefault
@@ -268,8 +268,8 @@ Partial Public Class FrmReportViewer
                 Dim radio As Integer
                 Select Case punkt
                     Case "XLS"
-                        ext = "." + ExcelExt
-                        If ExcelExt = "xlsx" Then
+                        ext = "." + VK.ExcelExt
+                        If VK.ExcelExt = "xlsx" Then
                             radio = CrystalDecisions.[Shared].ExportFormatType.ExcelWorkbook
                         Else
                             radio = CrystalDecisions.[Shared].ExportFormatType.Excel

@@ -86,7 +86,7 @@ Partial Public Class FrmReportViewer
                     ' The extension is appended to FileName, so callers pass the name without one.
                     ' Only ExcelExt "xlsx" gives the workbook format; any other value gives the
                     ' older Excel format.
-                    Case "XLS" : Ext = "." & ExcelExt : FormatExp = If(ExcelExt = "xlsx", ExportFormatType.ExcelWorkbook, ExportFormatType.Excel)
+                    Case "XLS" : Ext = "." & VK.ExcelExt : FormatExp = If(VK.ExcelExt = "xlsx", ExportFormatType.ExcelWorkbook, ExportFormatType.Excel)
                     Case "PDF" : Ext = ".pdf" : FormatExp = ExportFormatType.PortableDocFormat
                     ' Any format other than XLS or PDF, including the empty default, produces a
                     ' Word .doc file.

@@ -306,11 +306,11 @@ Partial Public Class FrmReportViewer
                 ' .doc file.
                 Select Case ExportFormat.ToUpper
                     Case "XLS"
-                        FileEnd = "." & ExcelExt
+                        FileEnd = "." & VK.ExcelExt
                         ' Only an ExcelExt of exactly "xlsx" selects the workbook format. Any
                         ' other value uses the older Excel format, but the file still ends in "."
                         ' & ExcelExt.
-                        ExportType = If(ExcelExt = "xlsx", CrystalDecisions.Shared.ExportFormatType.ExcelWorkbook, CrystalDecisions.Shared.ExportFormatType.Excel)
+                        ExportType = If(VK.ExcelExt = "xlsx", CrystalDecisions.Shared.ExportFormatType.ExcelWorkbook, CrystalDecisions.Shared.ExportFormatType.Excel)
                     Case "PDF"
                         FileEnd = ".pdf"
                         ExportType = CrystalDecisions.Shared.ExportFormatType.PortableDocFormat

@@ -263,13 +263,13 @@ Partial Public Class FrmReportViewer
                 ' ToUpper.
                 Select Case ExportFormat.ToUpper
                     Case "XLS"
-                        ext = "." & ExcelExt
+                        ext = "." & VK.ExcelExt
                         et = CrystalDecisions.Shared.ExportFormatType.Excel
                         ' Only ExcelExt equal to "xlsx" selects the workbook format. Any other
                         ' ExcelExt keeps the older Excel format but is still used as the
                         ' extension. For example, ExcelExt "xls" with FileName "ps_1" writes
                         ' ps_1.xls.
-                        If ExcelExt = "xlsx" Then et = CrystalDecisions.Shared.ExportFormatType.ExcelWorkbook
+                        If VK.ExcelExt = "xlsx" Then et = CrystalDecisions.Shared.ExportFormatType.ExcelWorkbook
                     Case "PDF"
                         ext = ".pdf"
                         et = CrystalDecisions.Shared.ExportFormatType.PortableDocFormat
@@ -450,9 +450,9 @@ Partial Public Class FrmReportViewer
 
                 Select Case ExportFormat.ToUpper
                     Case "XLS"
-                        ext = "." & ExcelExt
+                        ext = "." & VK.ExcelExt
                         et = CrystalDecisions.Shared.ExportFormatType.Excel
-                        If ExcelExt = "xlsx" Then et = CrystalDecisions.Shared.ExportFormatType.ExcelWorkbook
+                        If VK.ExcelExt = "xlsx" Then et = CrystalDecisions.Shared.ExportFormatType.ExcelWorkbook
                     Case "PDF"
                         ext = ".pdf"
                         et = CrystalDecisions.Shared.ExportFormatType.PortableDocFormat

@@ -245,10 +245,10 @@ Partial Public Class FrmReportViewer
                 Dim ftt As Integer
                 Select Case ExportFormat.ToUpper
                     Case "XLS"
-                        ext = "." & ExcelExt
+                        ext = "." & VK.ExcelExt
                         ' The workbook format is used only when ExcelExt is exactly "xlsx". Any
                         ' other value gives the older Excel format.
-                        ftt = If(ExcelExt = "xlsx", ExportFormatType.ExcelWorkbook, ExportFormatType.Excel)
+                        ftt = If(VK.ExcelExt = "xlsx", ExportFormatType.ExcelWorkbook, ExportFormatType.Excel)
                     Case "PDF"
                         ext = ".pdf"
                         ftt = ExportFormatType.PortableDocFormat

@@ -254,7 +254,7 @@ Partial Public Class FrmReportViewer
 
 
         '---Двусторонняя печать
-        If GLOBAL.blnPrintDuplex = True Then
+        If [GLOBAL].blnPrintDuplex = True Then
             ' Default leaves the duplex choice to the printer's own setting, while Simplex forces
             ' one-sided printing.
             rep1.PrintOptions.PrinterDuplex = PrinterDuplex.Default

@@ -294,8 +294,8 @@ Partial Public Class FrmReportViewer
                     Case "XLS"
                         ' ExcelExt is written without a dot. Only the exact lower-case "xlsx"
                         ' selects the workbook code.
-                        W = "." & ExcelExt
-                        ex = If(ExcelExt = "xlsx", 16, 4)
+                        W = "." & VK.ExcelExt
+                        ex = If(VK.ExcelExt = "xlsx", 16, 4)
                     Case "PDF"
                         W = ".pdf"
                         ex = 5

@@ -211,9 +211,9 @@ Partial Public Class FrmReportViewer
                 ' .doc file.
                 Select Case ExportFormat.ToUpper
                     Case "XLS"
-                        expFormat = "." & ExcelExt
+                        expFormat = "." & VK.ExcelExt
                         ' The export type code depends on whether ExcelExt is "xlsx".
-                        ex = If(ExcelExt = "xlsx", 16, 4)
+                        ex = If(VK.ExcelExt = "xlsx", 16, 4)
                     Case "PDF"
                         expFormat = ".pdf"
                         ex = 5

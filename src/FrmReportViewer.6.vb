@@ -314,8 +314,8 @@ Partial Public Class FrmReportViewer
                 ' Excel format with that extension.
                 Select Case ExportFormat.ToUpper
                     Case "XLS"
-                        sExt = "." & ExcelExt
-                        eft = If(ExcelExt = "xlsx", ExportFormatType.ExcelWorkbook, ExportFormatType.Excel)
+                        sExt = "." & VK.ExcelExt
+                        eft = If(VK.ExcelExt = "xlsx", ExportFormatType.ExcelWorkbook, ExportFormatType.Excel)
                     Case "PDF"
                         sExt = ".pdf"
                         eft = ExportFormatType.PortableDocFormat

@@ -267,8 +267,8 @@ Partial Public Class FrmReportViewer
                 ' with .xlsx, 4 with the other Excel extension, 5 with .pdf and 3 with .doc.
                 Dim iFileExt As Integer = 4
                 Select Case ExportFormat.ToUpper
-                    Case "XLS" : sFileExt = "." + ExcelExt
-                        If ExcelExt = "xlsx" Then iFileExt = 16 Else iFileExt = 4
+                    Case "XLS" : sFileExt = "." + VK.ExcelExt
+                        If VK.ExcelExt = "xlsx" Then iFileExt = 16 Else iFileExt = 4
                     Case "PDF" : sFileExt = ".pdf" : iFileExt = 5
                     ' Any format other than XLS or PDF, including an empty one, is saved as .doc.
                     Case Else : sFileExt = ".doc" : iFileExt = 3

@@ -345,11 +345,11 @@ Partial Public Class FrmReportViewer
 
                     Case "XLS"
 
-                        s_ext = "." & ExcelExt
+                        s_ext = "." & VK.ExcelExt
                         ' Both the extension and the format follow ExcelExt. For example, "xlsx"
                         ' gives ".xlsx" with ExcelWorkbook, while any other value gives the legacy
                         ' Excel format with that extension.
-                        v_FileFormat = IIf(ExcelExt = "xlsx", ExportFormatType.ExcelWorkbook, ExportFormatType.Excel)
+                        v_FileFormat = IIf(VK.ExcelExt = "xlsx", ExportFormatType.ExcelWorkbook, ExportFormatType.Excel)
 
                     Case "PDF"
 

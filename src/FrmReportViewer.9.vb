@@ -204,44 +204,44 @@ Partial Public Class FrmReportViewer
 
 
         '/////////////////////////////////////////////
-        rpt181I_6062.SetParameterValue("FIO", GLOBAL.sFIOVBK.Trim)
-        rpt181I_6062.SetParameterValue("DOL", GLOBAL.sDOLVBK.Trim)
-        rpt181I_6062.SetParameterValue("@PRINT_NPS", GLOBAL.blnPrint_N_PS)
-        rpt181I_6062.SetParameterValue("@PRINT_NPAGE", GLOBAL.blnPrint_N_Page)
-        rpt181I_6062.SetParameterValue("@PRINT_TELEX", GLOBAL.blnPrint_TELEX)
-        rpt181I_6062.SetParameterValue("PRINT_GR31_N_DOPSOGL", GLOBAL.blnPrint_GR31VBK_N_DOPSOGL)
+        rpt181I_6062.SetParameterValue("FIO", [GLOBAL].sFIOVBK.Trim)
+        rpt181I_6062.SetParameterValue("DOL", [GLOBAL].sDOLVBK.Trim)
+        rpt181I_6062.SetParameterValue("@PRINT_NPS", [GLOBAL].blnPrint_N_PS)
+        rpt181I_6062.SetParameterValue("@PRINT_NPAGE", [GLOBAL].blnPrint_N_Page)
+        rpt181I_6062.SetParameterValue("@PRINT_TELEX", [GLOBAL].blnPrint_TELEX)
+        rpt181I_6062.SetParameterValue("PRINT_GR31_N_DOPSOGL", [GLOBAL].blnPrint_GR31VBK_N_DOPSOGL)
         ' The logo path is passed only when the file exists and the logo flag is non-blank,
         ' otherwise an empty string. With And, both sides are evaluated even when the file is
         ' missing.
-        rpt181I_6062.SetParameterValue("PATH_LOG", IIf(File.Exists(GLOBAL.gPath_LOGO_VBK) And GLOBAL.gPR_LOGO_VBK.Trim.Length > 0, GLOBAL.gPath_LOGO_VBK, ""))
-        rpt181I_6062.SetParameterValue("@PRINT_TEXT", GLOBAL.sPrint_Text)
+        rpt181I_6062.SetParameterValue("PATH_LOG", IIf(File.Exists([GLOBAL].gPath_LOGO_VBK) And [GLOBAL].gPR_LOGO_VBK.Trim.Length > 0, [GLOBAL].gPath_LOGO_VBK, ""))
+        rpt181I_6062.SetParameterValue("@PRINT_TEXT", [GLOBAL].sPrint_Text)
         Dim s_ep As String = ""
         ' The stamp path is looked up only when the stamp flag is set. Otherwise the report gets
         ' an empty PATH_EP.
-        If GLOBAL.gPR_EP_VBK.Trim.Length > 0 Then s_ep = CheckAndGetgPath_EP("VBK", RESIDENT_ID, PS_ID, "", "")
+        If [GLOBAL].gPR_EP_VBK.Trim.Length > 0 Then s_ep = CheckAndGetgPath_EP("VBK", RESIDENT_ID, PS_ID, "", "")
         rpt181I_6062.SetParameterValue("PATH_EP", s_ep)
         ' The date defaults to the base date. It is replaced by sDATEVBK only when signatures are
         ' printed and that text is not blank. In either case the value goes through a "dd.MM.yyyy"
         ' string, so sDATEVBK must be in that form.
         T_s = Format(Common.gBaseDate, "dd.MM.yyyy")
-        If GLOBAL.blnPrint_Podpis_VBK = True And GLOBAL.sDATEVBK.Trim.Length > 0 Then
-            T_s = GLOBAL.sDATEVBK.Trim
+        If [GLOBAL].blnPrint_Podpis_VBK = True And [GLOBAL].sDATEVBK.Trim.Length > 0 Then
+            T_s = [GLOBAL].sDATEVBK.Trim
         End If
         rpt181I_6062.SetParameterValue("DATE", BCCAS.Convert.Date.FromString(T_s, "dd.MM.yyyy"))
 
         Dim m_ReportObj As ReportObject
         ' Sizing, placement and hiding the signature block all depend on the stamp flag. With it
         ' blank, gPR_NO_PODPIS_VBK has no effect.
-        If GLOBAL.gPR_EP_VBK.Trim.Length > 0 Then
+        If [GLOBAL].gPR_EP_VBK.Trim.Length > 0 Then
             m_ReportObj = CType(rpt181I_6062.PageFooterSection2.ReportObjects("Picture4"), CrystalDecisions.CrystalReports.Engine.ReportObject)
             Call GetSizeForStamp(m_ReportObj, "VBK")
             ' The saved top and left apply unless the setting is exactly "1". In that case
             ' Picture4 keeps the position it has after GetSizeForStamp.
-            If GLOBAL.gPR_CUR_SET_VBK.Trim <> "1" Then
-                rpt181I_6062.PageFooterSection2.ReportObjects("Picture4").Top = GLOBAL.gTOP_VBK
-                rpt181I_6062.PageFooterSection2.ReportObjects("Picture4").Left = GLOBAL.gLEFT_VBK
+            If [GLOBAL].gPR_CUR_SET_VBK.Trim <> "1" Then
+                rpt181I_6062.PageFooterSection2.ReportObjects("Picture4").Top = [GLOBAL].gTOP_VBK
+                rpt181I_6062.PageFooterSection2.ReportObjects("Picture4").Left = [GLOBAL].gLEFT_VBK
             End If
-            If GLOBAL.gPR_NO_PODPIS_VBK.Trim.Length > 0 Then
+            If [GLOBAL].gPR_NO_PODPIS_VBK.Trim.Length > 0 Then
                 rpt181I_6062.PageFooterSection2.ReportObjects("Box6").ObjectFormat.EnableSuppress = True
                 rpt181I_6062.PageFooterSection2.ReportObjects("Text3").ObjectFormat.EnableSuppress = True
                 rpt181I_6062.PageFooterSection2.ReportObjects("Text6").ObjectFormat.EnableSuppress = True
@@ -257,7 +257,7 @@ Partial Public Class FrmReportViewer
 
         ' Picture4 and the signature objects sit in this footer, so turning signatures off hides
         ' the stamp as well, whatever was set above.
-        If GLOBAL.blnPrint_Podpis_VBK = True Then
+        If [GLOBAL].blnPrint_Podpis_VBK = True Then
             rpt181I_6062.PageFooterSection2.SectionFormat.EnableSuppress = False
         Else
             rpt181I_6062.PageFooterSection2.SectionFormat.EnableSuppress = True
@@ -273,7 +273,7 @@ Partial Public Class FrmReportViewer
             rpt181I_6062.ReportFooterSection6.SectionFormat.EnableSuppress = True
             rpt181I_6062.ReportFooterSection7.SectionFormat.EnableSuppress = True
         End If
-        If GLOBAL.blnPrintDuplex = False Then
+        If [GLOBAL].blnPrintDuplex = False Then
             rpt181I_6062.PrintOptions.PrinterDuplex = CrystalDecisions.Shared.PrinterDuplex.Simplex
         Else
             rpt181I_6062.PrintOptions.PrinterDuplex = CrystalDecisions.Shared.PrinterDuplex.Default

@@ -325,8 +325,8 @@ Partial Public Class FrmReportViewer
                     Case "XLS"
                         ' ExcelExt "xlsx" selects the workbook format. Any other value selects the
                         ' older Excel format but still uses that value as the extension.
-                        ExportFileExt = "." & ExcelExt
-                        ExportFormatTypeN = If(ExcelExt = "xlsx", CrystalDecisions.Shared.ExportFormatType.ExcelWorkbook, CrystalDecisions.Shared.ExportFormatType.Excel)
+                        ExportFileExt = "." & VK.ExcelExt
+                        ExportFormatTypeN = If(VK.ExcelExt = "xlsx", CrystalDecisions.Shared.ExportFormatType.ExcelWorkbook, CrystalDecisions.Shared.ExportFormatType.Excel)
                     Case "PDF"
                         ExportFileExt = ".pdf"
                         ExportFormatTypeN = CrystalDecisions.Shared.ExportFormatType.PortableDocFormat

@@ -225,10 +225,10 @@ Partial Public Class FrmReportViewer
                 ' Any format other than XLS or PDF falls through to a Word .doc file.
                 Select Case ExportFormat.ToUpper
                     Case "XLS"
-                        Ext = "." & ExcelExt
+                        Ext = "." & VK.ExcelExt
                         ' An ExcelExt of "xlsx" gives the workbook format. Any other value gives
                         ' the older Excel format under that extension.
-                        FExp = If(ExcelExt = "xlsx", ExportFormatType.ExcelWorkbook, ExportFormatType.Excel)
+                        FExp = If(VK.ExcelExt = "xlsx", ExportFormatType.ExcelWorkbook, ExportFormatType.Excel)
                     Case "PDF"
                         Ext = ".pdf"
                         FExp = ExportFormatType.PortableDocFormat

@@ -34,14 +34,14 @@ Partial Public Class FrmSF_LOAD_REPORT
             ' treated as xlsx. If reading or converting the version throws, the code falls back to
             ' "xls" and the old row limit applies.
             If StrToDouble(oXL.Version.Trim) >= 12 Then
-                ExcelExt = "xlsx"
+                VK.ExcelExt = "xlsx"
             End If
         Catch ex As System.Exception
-            ExcelExt = "xls"
+            VK.ExcelExt = "xls"
         End Try
         ' The xls format holds at most 65 536 rows. In that case the user gets a message and no
         ' workbook is created.
-        If ExcelExt = "xls" AndAlso nRows > 65536 Then
+        If VK.ExcelExt = "xls" AndAlso nRows > 65536 Then
             BCCAS.Message.Information("Количество строк, возвращенных запросом, превышает 65 536." & vbCrLf & _
                                       "MS Excel имеет ограничение - не более 65 536 строк." & vbCrLf & _
                                       "Укажите дополнительные условия для уменьшения количества строк, возвращаемых запросом.", Text)

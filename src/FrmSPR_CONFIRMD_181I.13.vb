@@ -209,7 +209,7 @@ Partial Public Class FrmSPR_CONFIRMD_181I
     End Sub
 
     Private Sub btnFindThirdParty_Click(sender As Object, e As EventArgs) Handles btnFindThirdParty.Click
-        REFRESH.FindInCmb(cmbTHIRD_PARTY, True, False, "", Nothing)
+        ELSANOR.REFRESH.FindInCmb(cmbTHIRD_PARTY, True, False, "", Nothing)
     End Sub
 
     Private Sub btnAddThirdParty_Click(sender As Object, e As EventArgs) Handles btnAddThirdParty.Click

@@ -266,11 +266,11 @@ Public Class FrmSPR_CONFIRM_DOUBLE_GTD
     End Sub
 
     Private Sub btnFindResident_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindResident.Click
-        REFRESH.FindInCmb(cmbResidents, True, True, "RESIDENT", Nothing)
+        ELSANOR.REFRESH.FindInCmb(cmbResidents, True, True, "RESIDENT", Nothing)
     End Sub
 
     Private Sub btnFindPS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindPS.Click
-        REFRESH.FindInCmb(cmbPS, False, False, "", Nothing)
+        ELSANOR.REFRESH.FindInCmb(cmbPS, False, False, "", Nothing)
     End Sub
 
     Private Sub ChkOnlyDifPS_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ChkOnlyDifPS.KeyDown
@@ -345,7 +345,7 @@ Public Class FrmSPR_CONFIRM_DOUBLE_GTD
     End Sub
 
     Private Sub btnFindG_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindG.Click
-        REFRESH.FindInCmb(cmbGroups, False, False, "", Nothing)
+        ELSANOR.REFRESH.FindInCmb(cmbGroups, False, False, "", Nothing)
     End Sub
 
     Private Sub RadioBtnPrintWindow_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioBtnPrintWindow.CheckedChanged

@@ -35,7 +35,7 @@ Partial Public Class FrmSPR_VAL_OPRD_181I
     End Sub
 
     Private Sub btnFindSchet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindSchet.Click
-        REFRESH.FindInCmb(CObj(cmbNumSchet), True, False, "", Nothing)
+        ELSANOR.REFRESH.FindInCmb(CObj(cmbNumSchet), True, False, "", Nothing)
     End Sub
 
     ''' <summary>
@@ -428,7 +428,7 @@ Partial Public Class FrmSPR_VAL_OPRD_181I
 
 #Region "cmbPS"
     Private Sub btnFindPS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindPS.Click
-        REFRESH.FindInCmb(CObj(cmbPS), False, False, "", Nothing)
+        ELSANOR.REFRESH.FindInCmb(CObj(cmbPS), False, False, "", Nothing)
     End Sub
 
     Private Sub BtnClrPS_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnClrPS.Click

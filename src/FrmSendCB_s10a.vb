@@ -226,12 +226,12 @@ Public Class FrmSendCB_s10a
             ' Excel version 12 and above gets xlsx. If the version cannot be read, xls with its
             ' 65536-row limit is assumed.
             If StrToDouble(x.Version.Trim) >= 12 Then
-                ExcelExt = "xlsx"
+                VK.ExcelExt = "xlsx"
             End If
         Catch excExcel As Exception
-            ExcelExt = "xls"
+            VK.ExcelExt = "xls"
         End Try
-        If ExcelExt = "xls" AndAlso MaxCellRows > 65536 Then
+        If VK.ExcelExt = "xls" AndAlso MaxCellRows > 65536 Then
             Message.Information("Количество строк, возвращенных запросом, превышает 65 536." & vbCrLf &
                                 "MS Excel имеет ограничение - не более 65 536 строк.",
                                 "Укажите дополнительные условия для уменьшения количества строк, возвращаемых запросом.",

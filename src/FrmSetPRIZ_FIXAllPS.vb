@@ -147,7 +147,7 @@ Public Class FrmSetPRIZ_FIXAllPS
     Private Sub btnFindResident_Click(ByVal sender As System.Object,
                                       ByVal e As System.EventArgs) Handles btnFindResident.Click
 
-        REFRESH.FindInCmb(cmbResidents, True, True, "RESIDENT", Nothing)
+        ELSANOR.REFRESH.FindInCmb(cmbResidents, True, True, "RESIDENT", Nothing)
 
     End Sub
 
@@ -316,7 +316,7 @@ Public Class FrmSetPRIZ_FIXAllPS
     Private Sub btnFindG_Click(ByVal sender As System.Object,
                                ByVal e As System.EventArgs) Handles btnFindG.Click
 
-        REFRESH.FindInCmb(cmbGroups, False, False, "", Nothing)
+        ELSANOR.REFRESH.FindInCmb(cmbGroups, False, False, "", Nothing)
 
     End Sub
 

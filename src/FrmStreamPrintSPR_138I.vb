@@ -194,7 +194,7 @@ Public Class FrmStreamPrintSPR_138I
 #Region " Обработка событий контролов "
 
     Private Sub btnFindResident_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindResident.Click
-        REFRESH.FindInCmb(cmbResidents, True, True, "RESIDENT", Nothing)
+        ELSANOR.REFRESH.FindInCmb(cmbResidents, True, True, "RESIDENT", Nothing)
     End Sub
 
     Private Sub tbD_SPR_BEG_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tbD_SPR_BEG.KeyDown
@@ -524,7 +524,7 @@ Public Class FrmStreamPrintSPR_138I
     End Sub
 
     Private Sub btnFindG_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindG.Click
-        REFRESH.FindInCmb(cmbGroups, False, False, "", Nothing)
+        ELSANOR.REFRESH.FindInCmb(cmbGroups, False, False, "", Nothing)
     End Sub
 
     Private Sub btnSelDate1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelDate1.Click
@@ -589,7 +589,7 @@ Public Class FrmStreamPrintSPR_138I
     End Sub
 
     Private Sub btnFindPS_Click(sender As Object, e As EventArgs) Handles btnFindPS.Click
-        REFRESH.FindInCmb(cmbPS, False, False, "", Nothing)
+        ELSANOR.REFRESH.FindInCmb(cmbPS, False, False, "", Nothing)
     End Sub
 
     Private Sub cmbPS_KeyDown(sender As Object, e As KeyEventArgs) Handles cmbPS.KeyDown

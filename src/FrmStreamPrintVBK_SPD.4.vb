@@ -162,7 +162,7 @@ Partial Public Class FrmStreamPrintVBK_SPD
         End If
     End Sub
     Private Sub btnFindG_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnFindG.Click
-        REFRESH.FindInCmb(cmbGroups, False, False, "", Nothing)
+        ELSANOR.REFRESH.FindInCmb(cmbGroups, False, False, "", Nothing)
     End Sub
 #End Region
 

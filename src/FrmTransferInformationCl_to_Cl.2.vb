@@ -48,11 +48,11 @@ Partial Public Class FrmTransferInformationCl_to_Cl
 
 
     Private Sub btnFindResidentFrom_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindResidentFrom.Click
-        REFRESH.FindInCmb(cmbResidentsFrom, True, True, "RESIDENT", Nothing)
+        ELSANOR.REFRESH.FindInCmb(cmbResidentsFrom, True, True, "RESIDENT", Nothing)
     End Sub
 
     Private Sub btnFindResidentTo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindResidentTo.Click
-        REFRESH.FindInCmb(cmbResidentsTo, True, True, "RESIDENT", Nothing)
+        ELSANOR.REFRESH.FindInCmb(cmbResidentsTo, True, True, "RESIDENT", Nothing)
     End Sub
 
     Private Sub TunerForm()

@@ -68,27 +68,27 @@ Partial Public Class FrmUK_Credit
                                          & "," & " @D_OFORM_PEREVOD    = " & FormatDateForSQL(sDATE_OFORM_PEREVOD) _
                                          & "," & " @D_CLOSE            = " & FormatDateForSQL(sDATE_CLOSE) _
                                          & "," & " @O_CLOSE            = " & IIf(stDatePeredStatus.Trim.Length = 0, "NULL", "'" & FormatApostropheForSQL(stDatePeredStatus.Trim) & "'") _
-                                         & "," & " @FLAG_138_6_12_1    = " & Convert.ToInt16(GLOBAL.bln138_6_12_1_HANDE) _
-                                         & ", " & " @FLAG_138_6_12_4    = " & Convert.ToInt16(GLOBAL.bln138_6_12_4_HANDE) _
-                                         & ", " & " @FLAG_138_14_2      = " & Convert.ToInt16(GLOBAL.bln138_14_2_HANDE) _
-                                         & ", " & " @FLAG_181_5_7_1     = " & IIf(GLOBAL.bln181_5_7_1_HANDE = True, "1", "0") _
-                                         & ", " & " @FLAG_181_5_7_2     = " & IIf(GLOBAL.bln181_5_7_2_HANDE = True, "1", "0") _
-                                         & ", " & " @FLAG_181_5_7_3     = " & IIf(GLOBAL.bln181_5_7_3_HANDE = True, "1", "0") _
-                                         & ", " & " @FLAG_181_5_7_1_OPL     = " & IIf(GLOBAL.bln181_5_7_1_OPL_HANDE = True, "1", "0") _
-                                         & ", " & " @FLAG_181_5_7_1_SPR     = " & IIf(GLOBAL.bln181_5_7_1_SPR_HANDE = True, "1", "0") _
-                                         & ", " & " @FLAG_181_5_7_2_OPL     = " & IIf(GLOBAL.bln181_5_7_2_OPL_HANDE = True, "1", "0") _
-                                         & ", " & " @FLAG_181_5_7_2_SPR     = " & IIf(GLOBAL.bln181_5_7_2_SPR_HANDE = True, "1", "0") _
-                                         & ", " & " @FLAG_181_5_7_3_OPL     = " & IIf(GLOBAL.bln181_5_7_3_OPL_HANDE = True, "1", "0") _
-                                         & ", " & " @FLAG_181_5_7_3_SPR     = " & IIf(GLOBAL.bln181_5_7_3_SPR_HANDE = True, "1", "0") _
-                                         & ", " & " @FLAG_181_5_7_5     = " & IIf(GLOBAL.bln181_5_7_5_HANDE = True, "1", "0") _
-                                         & ", " & " @FLAG_181_5_7_6     = " & IIf(GLOBAL.bln181_5_7_6_HANDE = True, "1", "0") _
-                                         & ", " & " @FLAG_181_5_7_7     = " & IIf(GLOBAL.bln181_5_7_7_HANDE = True, "1", "0") _
-                                         & ", " & " @FLAG_181_5_7_8     = " & IIf(GLOBAL.bln181_5_7_8_HANDE = True, "1", "0") _
-                                         & ", " & " @FLAG_181_5_10      = " & Convert.ToInt16(GLOBAL.bln181_5_10_HANDE) _
-                                         & ", " & " @FLAG_181_10_2_5    = " & Convert.ToInt16(GLOBAL.bln181_10_2_5_HANDE) _
-                                         & ", " & " @FLAG_181_12_1      = " & Convert.ToInt16(GLOBAL.bln181_12_1_HANDE) _
-                                         & ", " & " @FLAG_181_10_2_5_SPR = " & Convert.ToInt16(GLOBAL.bln181_10_2_5_SPR_HANDE) _
-                                         & ", " & " @FLAG_181_10_2_5_OPL = " & Convert.ToInt16(GLOBAL.bln181_10_2_5_OPL_HANDE) _
+                                         & "," & " @FLAG_138_6_12_1    = " & Convert.ToInt16([GLOBAL].bln138_6_12_1_HANDE) _
+                                         & ", " & " @FLAG_138_6_12_4    = " & Convert.ToInt16([GLOBAL].bln138_6_12_4_HANDE) _
+                                         & ", " & " @FLAG_138_14_2      = " & Convert.ToInt16([GLOBAL].bln138_14_2_HANDE) _
+                                         & ", " & " @FLAG_181_5_7_1     = " & IIf([GLOBAL].bln181_5_7_1_HANDE = True, "1", "0") _
+                                         & ", " & " @FLAG_181_5_7_2     = " & IIf([GLOBAL].bln181_5_7_2_HANDE = True, "1", "0") _
+                                         & ", " & " @FLAG_181_5_7_3     = " & IIf([GLOBAL].bln181_5_7_3_HANDE = True, "1", "0") _
+                                         & ", " & " @FLAG_181_5_7_1_OPL     = " & IIf([GLOBAL].bln181_5_7_1_OPL_HANDE = True, "1", "0") _
+                                         & ", " & " @FLAG_181_5_7_1_SPR     = " & IIf([GLOBAL].bln181_5_7_1_SPR_HANDE = True, "1", "0") _
+                                         & ", " & " @FLAG_181_5_7_2_OPL     = " & IIf([GLOBAL].bln181_5_7_2_OPL_HANDE = True, "1", "0") _
+                                         & ", " & " @FLAG_181_5_7_2_SPR     = " & IIf([GLOBAL].bln181_5_7_2_SPR_HANDE = True, "1", "0") _
+                                         & ", " & " @FLAG_181_5_7_3_OPL     = " & IIf([GLOBAL].bln181_5_7_3_OPL_HANDE = True, "1", "0") _
+                                         & ", " & " @FLAG_181_5_7_3_SPR     = " & IIf([GLOBAL].bln181_5_7_3_SPR_HANDE = True, "1", "0") _
+                                         & ", " & " @FLAG_181_5_7_5     = " & IIf([GLOBAL].bln181_5_7_5_HANDE = True, "1", "0") _
+                                         & ", " & " @FLAG_181_5_7_6     = " & IIf([GLOBAL].bln181_5_7_6_HANDE = True, "1", "0") _
+                                         & ", " & " @FLAG_181_5_7_7     = " & IIf([GLOBAL].bln181_5_7_7_HANDE = True, "1", "0") _
+                                         & ", " & " @FLAG_181_5_7_8     = " & IIf([GLOBAL].bln181_5_7_8_HANDE = True, "1", "0") _
+                                         & ", " & " @FLAG_181_5_10      = " & Convert.ToInt16([GLOBAL].bln181_5_10_HANDE) _
+                                         & ", " & " @FLAG_181_10_2_5    = " & Convert.ToInt16([GLOBAL].bln181_10_2_5_HANDE) _
+                                         & ", " & " @FLAG_181_12_1      = " & Convert.ToInt16([GLOBAL].bln181_12_1_HANDE) _
+                                         & ", " & " @FLAG_181_10_2_5_SPR = " & Convert.ToInt16([GLOBAL].bln181_10_2_5_SPR_HANDE) _
+                                         & ", " & " @FLAG_181_10_2_5_OPL = " & Convert.ToInt16([GLOBAL].bln181_10_2_5_OPL_HANDE) _
                                          & ", " & " @RC_181_5_7_2   = 0" _
                                          & ", " & " @RC_181_5_7_1   = 0" _
                                          & ", " & " @RC_181_5_7_3   = 0" _

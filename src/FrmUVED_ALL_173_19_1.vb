@@ -12,12 +12,12 @@ Partial Public Class FrmUVED_ALL_173_19_1
     ''' <summary>
     ''' (0) is an upper bound, so this array starts with one element, not zero.
     ''' </summary>
-    Dim aStructReplWord(0) As GLOBAL.StructReplWord
+    Dim aStructReplWord(0) As [GLOBAL].StructReplWord
     ''' <summary>
     ''' Nothing until a table is assigned, unlike the DataSets created above.
     ''' </summary>
     Dim DT_173_19_1 As DataTable
-    Dim structFileNameUVED_ALL_173_19_1 As GLOBAL.gFileNameUVED
+    Dim structFileNameUVED_ALL_173_19_1 As [GLOBAL].gFileNameUVED
     Dim DS_TypeResidents As New DataSet
     ''' <summary>
     ''' With no initializer these strings start as Nothing, not "", until code assigns them.

@@ -14,14 +14,14 @@ Partial Public Class FrmUVED_ALL_ENDPS
     ''' Declared with upper bound 0, so the array already holds one element; enlarge it with ReDim
     ''' Preserve so earlier entries are kept.
     ''' </summary>
-    Private aStructReplWord(0) As GLOBAL.StructReplWord
+    Private aStructReplWord(0) As [GLOBAL].StructReplWord
     ''' <summary>
     ''' Declared without bounds, so this stays Nothing until it is ReDim'd; reading its Length first
     ''' throws.
     ''' </summary>
-    Private aStructFillTableWord() As GLOBAL.StructFillTableWord
+    Private aStructFillTableWord() As [GLOBAL].StructFillTableWord
 
-    Private structFileNameUVED_ALL_ENDPS As GLOBAL.gFileNameUVED
+    Private structFileNameUVED_ALL_ENDPS As [GLOBAL].gFileNameUVED
     Private DS_TypeResidents As New System.Data.DataSet
     ''' <summary>
     ''' None of these has an initializer, so each starts as Nothing rather than an empty string,

@@ -476,7 +476,7 @@ Public Class FrmUVED_ALL_ENDPS_LOG
 
 #Region " btnFindResident_Click() "
     Private Sub btnFindResident_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindResident.Click
-        REFRESH.FindInCmb(Me.cmbResidents, True, True, "RESIDENT", Nothing)
+        ELSANOR.REFRESH.FindInCmb(Me.cmbResidents, True, True, "RESIDENT", Nothing)
     End Sub
 #End Region
 

@@ -206,7 +206,7 @@ Partial Public Class FrmUVED_ALL_VAL
     Private Sub btnFindResident_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindResident.Click
         ' The search runs against the RESIDENT data in DS_Residents, so that data set must be
         ' loaded before the button is usable.
-        REFRESH.FindInCmb(cmbResidents, True, True, "RESIDENT", DS_Residents)
+        ELSANOR.REFRESH.FindInCmb(cmbResidents, True, True, "RESIDENT", DS_Residents)
     End Sub
 
     Private Sub btnPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPreview.Click

@@ -414,7 +414,7 @@ Public Class FrmUVED_NO_VIOLATIONS_LOG
     End Sub
 
     Private Sub btnFindResident_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnFindResident.Click
-        REFRESH.FindInCmb(cmbResidents, True, True, "RESIDENT", Nothing)
+        ELSANOR.REFRESH.FindInCmb(cmbResidents, True, True, "RESIDENT", Nothing)
         Exit Sub
     End Sub
 

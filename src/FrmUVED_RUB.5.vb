@@ -153,7 +153,7 @@ Partial Public Class FrmUVED_RUB
     End Sub
 
     Private Sub btnFindResident_Click(sender As Object, e As EventArgs) Handles btnFindResident.Click
-        REFRESH.FindInCmb(cmbResidents, True, True, "RESIDENT", DS_Residents)
+        ELSANOR.REFRESH.FindInCmb(cmbResidents, True, True, "RESIDENT", DS_Residents)
     End Sub
 
 End Class

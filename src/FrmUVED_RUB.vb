@@ -15,7 +15,7 @@ Partial Public Class FrmUVED_RUB
     ''' In Visual Basic the number in parentheses is the upper bound, so this array starts with one
     ''' element at index 0 rather than being empty.
     ''' </summary>
-    Private aStructReplWord(0) As GLOBAL.StructReplWord
+    Private aStructReplWord(0) As [GLOBAL].StructReplWord
     ''' <summary>
     ''' Dim at class level is Private, so these are reachable only from this form.
     ''' </summary>

@@ -175,6 +175,6 @@ Partial Public Class FrmUVED_VAL
         Common.FiltrInputDate(TxtDATE_MAKE)
     End Sub
     Private Sub btnFindResident_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindResident.Click
-        REFRESH.FindInCmb(cmbResidents, True, True, "RESIDENT", DS_Residents)
+        ELSANOR.REFRESH.FindInCmb(cmbResidents, True, True, "RESIDENT", DS_Residents)
     End Sub
 End Class

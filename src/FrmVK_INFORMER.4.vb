@@ -21,11 +21,11 @@ Partial Public Class FrmVK_INFORMER
         Try
             ' Excel version 12 and above writes xlsx. If the version cannot be read or parsed, the
             ' format falls back to xls, which brings in the row limit below.
-            If StrToDouble(XLS.Version.Trim) >= 12 Then ExcelExt = "xlsx"
+            If StrToDouble(XLS.Version.Trim) >= 12 Then VK.ExcelExt = "xlsx"
         Catch ex As Exception
-            ExcelExt = "xls"
+            VK.ExcelExt = "xls"
         End Try
-        If ExcelExt = "xls" Then
+        If VK.ExcelExt = "xls" Then
             'MS Excel имеет ограничения
             If irow > 65536 Then
                 Message.Information("Количество строк, возвращенных запросом, превышает 65 536." + vbCrLf _

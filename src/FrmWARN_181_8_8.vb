@@ -207,7 +207,7 @@ Public Class FrmWARN_181_8_8
     End Sub
 
     Private Sub btnFindResident_Click(sender As Object, e As EventArgs) Handles btnFindResident.Click
-        REFRESH.FindInCmb(cmbResidents, True, True, "RESIDENT", Nothing)
+        ELSANOR.REFRESH.FindInCmb(cmbResidents, True, True, "RESIDENT", Nothing)
     End Sub
 
     Private Sub cmbResidents_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbResidents.SelectedIndexChanged
@@ -288,7 +288,7 @@ Public Class FrmWARN_181_8_8
     '======================================================================================================================================
 
     Private Sub btnFindPS_Click(sender As Object, e As EventArgs) Handles btnFindPS.Click
-        REFRESH.FindInCmb(cmbPS, False, False, "", Nothing)
+        ELSANOR.REFRESH.FindInCmb(cmbPS, False, False, "", Nothing)
     End Sub
 
     Private Sub cmbPS_KeyDown(sender As Object, e As KeyEventArgs) Handles cmbPS.KeyDown
@@ -367,7 +367,7 @@ Public Class FrmWARN_181_8_8
     End Sub
 
     Private Sub btnFindG_Click(sender As Object, e As EventArgs) Handles btnFindG.Click
-        REFRESH.FindInCmb(cmbGroups, False, False, "", Nothing)
+        ELSANOR.REFRESH.FindInCmb(cmbGroups, False, False, "", Nothing)
     End Sub
 
     Private Sub cmbGroups_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbGroups.SelectedIndexChanged

@@ -197,7 +197,7 @@ Public Class FrmXmlDoc_Move
 
     ''' <summary>
     ''' Binds the bank's client list to cmbSynchResident and records the RESIDENT_ID of every row in
-    ''' REFRESH.aCmbRESIDENT_ID. If loading fails or the list is empty, matching is disabled.
+    ''' ELSANOR.REFRESH.aCmbRESIDENT_ID. If loading fails or the list is empty, matching is disabled.
     ''' </summary>
     Private Sub FillResidents()
 
@@ -235,10 +235,10 @@ Public Class FrmXmlDoc_Move
         ' ReDim takes an upper bound, so the array gets one slot more than there are rows. The
         ' loop fills indexes 0 to Count-1 in the same order as the combo's rows, and the last slot
         ' keeps 0.
-        ReDim REFRESH.aCmbRESIDENT_ID(dt.Rows.Count)
+        ReDim ELSANOR.REFRESH.aCmbRESIDENT_ID(dt.Rows.Count)
         Dim icr As Integer = dt.Rows.Count - 1
         For i = 0 To icr
-            REFRESH.aCmbRESIDENT_ID(i) = CType(dt.Rows(i).Item("RESIDENT_ID"), Integer)
+            ELSANOR.REFRESH.aCmbRESIDENT_ID(i) = CType(dt.Rows(i).Item("RESIDENT_ID"), Integer)
         Next
 
     End Sub
@@ -1068,7 +1068,7 @@ Public Class FrmXmlDoc_Move
 
 
     Private Sub btnFindResidentExist_Click(sender As Object, e As EventArgs) Handles btnFindResidentExist.Click
-        REFRESH.FindInCmb(cmbSynchResident, True, True, "RESIDENT", Nothing)
+        ELSANOR.REFRESH.FindInCmb(cmbSynchResident, True, True, "RESIDENT", Nothing)
     End Sub
 
     Private Sub bCancel_Click(sender As Object, e As EventArgs) Handles bCancel.Click

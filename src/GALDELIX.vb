@@ -31,7 +31,7 @@ Partial Module GALDELIX
         ' The header row counts toward the limit. For example, 65,536 data rows plus a header
         ' gives 65,537 and is refused. The check applies only when ExcelExt is exactly "xls".
         FirstStr = DS.Tables(0).Rows.Count + IIf(ChkIncludeHader, 1, 0)
-        If ExcelExt = "xls" AndAlso FirstStr > 65536 Then
+        If VK.ExcelExt = "xls" AndAlso FirstStr > 65536 Then
             'MS Excel имеет ограчение - не более 65 536 строк
             DS.Reset()
             DS.Clear()

@@ -26,13 +26,13 @@ Partial Module VK
             ' Versions 12 and later write xlsx. If reading the version throws, the export falls
             ' back to xls.
             If StrToDouble(CStr(ExcelApp.Version).Trim) >= 12 Then
-                ExcelExt = "xlsx"
+                VK.ExcelExt = "xlsx"
             End If
         Catch ex As Exception
-            ExcelExt = "xls"
+            VK.ExcelExt = "xls"
         End Try
 
-        If ExcelExt = "xls" Then
+        If VK.ExcelExt = "xls" Then
             ' The 65,536-row limit applies only to the xls format.
             If i > 65536 Then
                 BCCAS.Message.Information("Количество строк, возвращенных запросом, превышает 65 536." & vbNewLine & "MS Excel имеет ограничение - не более 65 536 строк.", "Укажите дополнительные условия для уменьшения количества строк, возвращаемых запросом.")

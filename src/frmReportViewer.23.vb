@@ -143,10 +143,10 @@ Partial Public Class FrmReportViewer
                 ' falls back to Word.
                 Select Case ExportFormat.ToUpper
                     Case "XLS"
-                        ExportFileExt = "." & ExcelExt
+                        ExportFileExt = "." & VK.ExcelExt
                         ' The workbook format is chosen only for an exact lowercase "xlsx". For
                         ' example, "XLSX" yields the older Excel format with a ".XLSX" extension.
-                        ExportFormatA = If(ExcelExt = "xlsx", ExportFormatType.ExcelWorkbook, ExportFormatType.Excel)
+                        ExportFormatA = If(VK.ExcelExt = "xlsx", ExportFormatType.ExcelWorkbook, ExportFormatType.Excel)
                     Case "PDF"
                         ExportFileExt = ".pdf"
                         ExportFormatA = ExportFormatType.PortableDocFormat
@@ -294,10 +294,10 @@ Partial Public Class FrmReportViewer
                 Dim ExportFormatA As ExportFormatType
                 Select Case ExportFormat.ToUpper
                     Case "XLS"
-                        ExportFileExt = "." & ExcelExt
+                        ExportFileExt = "." & VK.ExcelExt
                         ' The workbook format is chosen only for an exact lowercase "xlsx". Other
                         ' spellings get the older Excel format.
-                        ExportFormatA = If(ExcelExt = "xlsx", ExportFormatType.ExcelWorkbook, ExportFormatType.Excel)
+                        ExportFormatA = If(VK.ExcelExt = "xlsx", ExportFormatType.ExcelWorkbook, ExportFormatType.Excel)
                     Case "PDF"
                         ExportFileExt = ".pdf"
                         ExportFormatA = ExportFormatType.PortableDocFormat

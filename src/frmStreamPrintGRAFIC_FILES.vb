@@ -744,7 +744,7 @@ Public Class FrmStreamPrintGRAFIC_FILES
     End Sub
 
     Private Sub btnFindG_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindG.Click
-        Call REFRESH.FindInCmb(CObj(Me.cmbGroups), False, False, "", Nothing)
+        Call ELSANOR.REFRESH.FindInCmb(CObj(Me.cmbGroups), False, False, "", Nothing)
     End Sub
 
     Private Sub cmbPS_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbPS.KeyDown
@@ -880,15 +880,15 @@ Public Class FrmStreamPrintGRAFIC_FILES
     End Sub
 
     Private Sub btnFindDogovor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindDogovor.Click
-        Call REFRESH.FindInCmb(CObj(Me.cmbDOGOVOR), False, False, "", Nothing)
+        Call ELSANOR.REFRESH.FindInCmb(CObj(Me.cmbDOGOVOR), False, False, "", Nothing)
     End Sub
 
     Private Sub btnFindPS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindPS.Click
-        Call REFRESH.FindInCmb(CObj(Me.cmbPS), False, False, "", Nothing)
+        Call ELSANOR.REFRESH.FindInCmb(CObj(Me.cmbPS), False, False, "", Nothing)
     End Sub
 
     Private Sub btnFindResident_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindResident.Click
-        Call REFRESH.FindInCmb(CObj(Me.cmbResidents), True, True, "RESIDENT", Nothing)
+        Call ELSANOR.REFRESH.FindInCmb(CObj(Me.cmbResidents), True, True, "RESIDENT", Nothing)
     End Sub
 
 #Region "Write Protokol"
