@@ -189,6 +189,7 @@ Partial Public Class FrmGRAFIC_FILESD_NEW
     Private Enum Action
         Insert          ' Добавление появление записи на форму для добавления
         Edit            ' Изменение записи
+        New_ = Insert
     End Enum
 
     ''' <summary>

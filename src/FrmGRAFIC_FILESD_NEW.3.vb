@@ -778,7 +778,7 @@ Partial Public Class FrmGRAFIC_FILESD_NEW
 
     Private Sub tbPATH_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles tbPATH.Enter
         If rbSaveURL.Checked AndAlso (tbPATH.Text.StartsWith("http://", StringComparison.OrdinalIgnoreCase) And tbPATH.SelectionLength = 0) AndAlso Me.IsHandleCreated Then
-            Me.BeginInvoke(New Action(Sub()
+            Me.BeginInvoke(New System.Action(Sub()
                                           tbPATH.Select(7, tbPATH.Text.Length - 7)
                                       End Sub))
         End If

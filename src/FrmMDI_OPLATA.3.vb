@@ -65,7 +65,7 @@ Partial Public Class FrmMDI_OPLATA
             End If
             ' Insert mode gets zeros for the payment IDs, so the dialog starts with an empty
             ' payment.
-            Using frm As New FrmOplataD(Action.Insert, CInt(cmbResidents.SelectedValue), 0, 0, 0)
+            Using frm As New FrmOplataD(Action.Insert, CInt(FFrmMain.cmbResidents.SelectedValue), 0, 0, 0)
                 frm.ShowDialog()
             End Using
         End If
@@ -468,24 +468,24 @@ Partial Public Class FrmMDI_OPLATA
     Private Sub DocumentsContextMenu_Opening(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles DocumentsContextMenu.Opening
         ' The menu mirrors the toolbar buttons' state, text and images, so both controls always
         ' offer the same actions.
-        menuAdd.Enabled = btnAdd.Enabled
-        menuEdit.Enabled = btnEdit.Enabled
-        menuEdit.Text = btnEdit.Text
-        menuDelete.Enabled = btnDelete.Enabled
-        menuDublicate.Enabled = btnCopy.Enabled
+        menuAdd.Enabled = FFrmMain.btnAdd.Enabled
+        menuEdit.Enabled = FFrmMain.btnEdit.Enabled
+        menuEdit.Text = FFrmMain.btnEdit.Text
+        menuDelete.Enabled = FFrmMain.btnDelete.Enabled
+        menuDublicate.Enabled = FFrmMain.btnCopy.Enabled
 
-        menuAdd.Image = btnAdd.Image
-        menuEdit.Image = btnEdit.Image
-        menuDelete.Image = btnDelete.Image
-        menuDublicate.Image = btnCopy.Image
+        menuAdd.Image = FFrmMain.btnAdd.Image
+        menuEdit.Image = FFrmMain.btnEdit.Image
+        menuDelete.Image = FFrmMain.btnDelete.Image
+        menuDublicate.Image = FFrmMain.btnCopy.Image
 
-        menuLock.Enabled = btnCloseOpen.Enabled
-        menuLock.Text = btnCloseOpen.Text
+        menuLock.Enabled = FFrmMain.btnCloseOpen.Enabled
+        menuLock.Text = FFrmMain.btnCloseOpen.Text
         ' Authorisation is hidden rather than greyed out when its button is disabled.
-        menuAuthorisation.Visible = btnAuthorization.Enabled
-        menuAuthorisation.Text = btnAuthorization.Text
-        menuLock.Image = btnCloseOpen.Image
-        menuAuthorisation.Image = btnAuthorization.Image
+        menuAuthorisation.Visible = FFrmMain.btnAuthorization.Enabled
+        menuAuthorisation.Text = FFrmMain.btnAuthorization.Text
+        menuLock.Image = FFrmMain.btnCloseOpen.Image
+        menuAuthorisation.Image = FFrmMain.btnAuthorization.Image
 
         ' The bulk submenu is enabled only while rows are chosen. Each bulk item then checks its
         ' own right, matching the checks the workers repeat per row.
@@ -530,8 +530,8 @@ Partial Public Class FrmMDI_OPLATA
         menuTotalSum.Checked = Not SplitContainerOplata.Panel2Collapsed
         menuLog.Enabled = Table.RowCount > 0
 
-        menuSearch.Image = btnFind.Image
-        menuFilter.Image = btnFilter.Image
+        menuSearch.Image = FFrmMain.btnFind.Image
+        menuFilter.Image = FFrmMain.btnFilter.Image
 
 
     End Sub

@@ -38,10 +38,10 @@ Public Class FrmMDI_THIRD_PARTY : Implements IMDI
     Public Shared Sub RefreshThirdParty(type As RowSelect,
                                         Optional thirdPartyID As Integer? = Nothing,
                                         Optional noRefresh As Boolean = False)
-        If IsMdiFormOpen(MDIForm.ThirdParty) Then
+        If FFrmMain.IsMdiFormOpen(MDIForm.ThirdParty) Then
             ' RefreshThirdParty is Shared, so it reaches the open form's grid through IMDI.Table
             ' rather than through Me.
-            Dim grid As GridView = CType(GetMDIForm(MDIForm.ThirdParty), IMDI).Table
+            Dim grid As GridView = CType(FFrmMain.GetMDIForm(MDIForm.ThirdParty), IMDI).Table
 
             If noRefresh And thirdPartyID IsNot Nothing Then
                 ' Only the grid selection moves here, and no query is run. The move is skipped
@@ -60,7 +60,7 @@ Public Class FrmMDI_THIRD_PARTY : Implements IMDI
                 ' Otherwise no key is passed and the type alone decides the selection.
                 grid.UpdateDataSource(info.DT, type, If(thirdPartyID.HasValue, New PrimaryKey From {{"THIRD_PARTY_ID", thirdPartyID}}, Nothing), UpdateSettings.Default)
 
-                FFrmDebug.AddText("MDI: ТРЕТЬИ ЛИЦА (RESIDENT_ID=" & command.Parameters("@RESIDENT_ID").Value & ")")
+                FFrmMain.FFrmDebug.AddText("MDI: ТРЕТЬИ ЛИЦА (RESIDENT_ID=" & command.Parameters("@RESIDENT_ID").Value & ")")
             End If
         End If
     End Sub
@@ -388,7 +388,7 @@ Public Class FrmMDI_THIRD_PARTY : Implements IMDI
         Dim thirdPartyID As Integer = 0
         ' When opened from a payment, PD or SPD form, the list positions on the third party that
         ' form refers to. A value of 0 means there is none, and the whole list is loaded.
-        Select Case GetActiveMDIFormType(True)
+        Select Case FFrmMain.GetActiveMDIFormType(True)
             Case MDIForm.Oplata : thirdPartyID = CurrentID.OPL_THIRD_PARTY_ID
             Case MDIForm.PD : thirdPartyID = CurrentID.PD_THIRD_PARTY_ID
             Case MDIForm.SPD : thirdPartyID = CurrentID.SPD_PD_THIRD_PARTY_ID
@@ -405,17 +405,17 @@ Public Class FrmMDI_THIRD_PARTY : Implements IMDI
     Private Sub DocumentsContextMenu_Opening(sender As Object, e As CancelEventArgs) Handles DocumentsContextMenu.Opening
         ' The menu items copy the enabled state, text and image of the toolbar buttons, so both
         ' entry points always offer the same actions.
-        menuAdd.Enabled = btnAdd.Enabled
-        menuEdit.Enabled = btnEdit.Enabled
-        menuEdit.Text = btnEdit.Text
-        menuDelete.Enabled = btnDelete.Enabled
-        menuAdd.Image = btnAdd.Image
-        menuEdit.Image = btnEdit.Image
-        menuDelete.Image = btnDelete.Image
-        menuLock.Image = btnCloseOpen.Image
+        menuAdd.Enabled = FFrmMain.btnAdd.Enabled
+        menuEdit.Enabled = FFrmMain.btnEdit.Enabled
+        menuEdit.Text = FFrmMain.btnEdit.Text
+        menuDelete.Enabled = FFrmMain.btnDelete.Enabled
+        menuAdd.Image = FFrmMain.btnAdd.Image
+        menuEdit.Image = FFrmMain.btnEdit.Image
+        menuDelete.Image = FFrmMain.btnDelete.Image
+        menuLock.Image = FFrmMain.btnCloseOpen.Image
 
-        menuLock.Enabled = btnCloseOpen.Enabled
-        menuLock.Text = btnCloseOpen.Text
+        menuLock.Enabled = FFrmMain.btnCloseOpen.Enabled
+        menuLock.Text = FFrmMain.btnCloseOpen.Text
 
         ' Mass operations act on ChosenRows, so the submenu is enabled only when at least one row
         ' is chosen, and it shows the count.

@@ -208,7 +208,7 @@ Partial Public Class FrmPS_Contract
 
         ' A number is proposed only for a new record; an existing record keeps the number it
         ' already has.
-        If _userOperation = USER_OPERATION.OPERATION_NEW Then
+        If _userOperation = Action.Insert Then
 
             ' определяем код документа - в зависимости от типа операции
             ' сформировываем основную часть номера Пспорта сделки

@@ -234,7 +234,7 @@ Partial Public Class FrmPS_Contract_138I
             End If
 
             ' A number is generated only for a new passport. Editing keeps the stored number.
-            If _userOperation = MDI.TypeUserOperation.Add Then
+            If _userOperation = Action.Add Then
                 Try
                     adp = New SqlClient.SqlDataAdapter("EXECUTE MAKE_N_PS " & _
                                                        " @BANK_ID   = " & BCCAS.Current.Bank.ID.ToString & _
@@ -564,7 +564,7 @@ Partial Public Class FrmPS_Contract_138I
         End If
 
         ' A new passport is inserted; an existing one is updated.
-        If _userOperation = MDI.TypeUserOperation.Add Then
+        If _userOperation = Action.Add Then
             PS_ADD()
         Else
             PS_EDIT()

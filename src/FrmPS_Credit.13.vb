@@ -19,7 +19,7 @@ Partial Public Class FrmPS_Credit
             tbKodContract.Text = kodkontr
         End If
         'При добавлении выбираем Номер Паспорта сделки
-        If _userOperation = TUserOperation.Add Then
+        If _userOperation = Action.Add Then
             Try
                 Dim MySQL As String
                 ' BANK_ID and BASE_DATE are written into the command text, while @TYPE is bound as
@@ -124,7 +124,7 @@ Partial Public Class FrmPS_Credit
             ' A return of 0 means the code was found. Any other value is treated as unknown.
             If VALW_GetName(Trim(tbKVALK.Text), valw_name) = 0 Then
                 tbNameValw.Text = valw_name
-                If _userOperation = TUserOperation.Add Then
+                If _userOperation = Action.Add Then
                     cmbF2_R62_G1.Text = tbKVALK.Text.Trim
                     tbNAMEV.Text = valw_name
                 End If
@@ -146,7 +146,7 @@ Partial Public Class FrmPS_Credit
                 ' For an unknown code, the name fields are cleared (the debt ones only when
                 ' adding), and the rate list is reloaded with an empty code.
                 tbNameValw.Text = ""
-                If _userOperation = TUserOperation.Add Then
+                If _userOperation = Action.Add Then
                     cmbF2_R62_G1.Text = ""
                     tbNAMEV.Text = ""
                 End If

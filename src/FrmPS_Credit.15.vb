@@ -647,7 +647,7 @@ Partial Public Class FrmPS_Credit
     Private Sub cmbF2_R62_G1_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbF2_R62_G1.Validated
         ' In VIEW mode the code is neither looked up nor checked here. SelectedIndexChanged above
         ' still fills the name in every mode.
-        If _userOperation <> TUserOperation.VIEW Then
+        If _userOperation <> Action.View Then
             Dim Name As String = ""
             If cmbF2_R62_G1.Text.Trim.Length > 0 Then
                 VALW_GetName(cmbF2_R62_G1.Text.Trim, Name)
@@ -665,7 +665,7 @@ Partial Public Class FrmPS_Credit
     End Sub
 
     Private Sub cmbF2_R62_G1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbF2_R62_G1.TextChanged
-        If _userOperation <> TUserOperation.VIEW Then
+        If _userOperation <> Action.View Then
             Dim Name As String = ""
             If cmbF2_R62_G1.Text.Trim.Length > 0 Then
                 VALW_GetName(cmbF2_R62_G1.Text.Trim, Name)

@@ -45,7 +45,7 @@ Partial Public Class FrmPS_Credit_138I
             End If
             ' ------------------------
 
-            If _userOperation = FRMTask.UserOperation.Create Then
+            If _userOperation = Action.Create Then
                 Try
                     ' The kind code goes in as a parameter. The bank id and base date are built
                     ' into the text.
@@ -117,7 +117,7 @@ Partial Public Class FrmPS_Credit_138I
 
         If TabPS_Credit.SelectedTab Is TabZadol Then
             ' A passport being created has no id yet, so there are no debt records to read.
-            If _userOperation <> FRMTask.UserOperation.Create Then
+            If _userOperation <> Action.Create Then
                 Zadol()
             End If
         End If

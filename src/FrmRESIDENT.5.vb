@@ -9,7 +9,7 @@ Partial Public Class FrmRESIDENT
     ''' </summary>
     Private Sub Save()
         If Check() Then
-            Dim cmd = Current.Sql.NewSqlCommand(If(_userOperation = Operation.Add, "RESIDENTS_INSERT", "RESIDENTS_UPDATE"), CommandType.StoredProcedure)
+            Dim cmd = Current.Sql.NewSqlCommand(If(_userOperation = Action.Add, "RESIDENTS_INSERT", "RESIDENTS_UPDATE"), CommandType.StoredProcedure)
             ' An empty string when no type is chosen. This value alone decides which optional
             ' parameter groups below are added, so an empty type sends none of the person fields.
             Dim typeOSB As String = If(cmbTYPE.SelectedIndex = -1, "", cmbTYPE.SelectedValue)
@@ -19,7 +19,7 @@ Partial Public Class FrmRESIDENT
                 ' @TELEX goes both ways. The procedure may change the value, and on success it is
                 ' written back into tbTELEX.
                 .Add(New SqlClient.SqlParameter("@TELEX", SqlDbType.VarChar, 40) With {.Value = tbTELEX.Text, .Direction = ParameterDirection.InputOutput})
-                If _userOperation = Operation.Add Then
+                If _userOperation = Action.Add Then
                     ' For a new record the id comes back as an output. For an edit the current id
                     ' is sent in. In both cases it is read back into _residentID on success.
                     cmd.Parameters.Add("@RESIDENT_ID", SqlDbType.Int).Direction = ParameterDirection.Output
@@ -130,7 +130,7 @@ Partial Public Class FrmRESIDENT
             ' A true Status is treated as a failed execution. The procedure's return code is
             ' examined only when Status is false.
             If ExecuteInfo.Status Then
-                Message.Error("Ошибка при " & If(_userOperation = Operation.Add, "добавлении", "изменении") &
+                Message.Error("Ошибка при " & If(_userOperation = Action.Add, "добавлении", "изменении") &
                               " сведений о Клиенте Банка.", ExecuteInfo.Error, Me.Text)
             Else
                 Select Case ExecuteInfo.ReturnValue
@@ -139,7 +139,7 @@ Partial Public Class FrmRESIDENT
                         ' stored id.
                         _residentID = cmd.Parameters("@RESIDENT_ID").Value
                         tbTELEX.Text = cmd.Parameters("@TELEX").Value.ToString
-                        If _userOperation = Operation.Add Then
+                        If _userOperation = Action.Add Then
                             ' A new record is registered with the Residents window by its id, and
                             ' this form then closes. An edit refreshes that window and keeps the
                             ' form open.

@@ -367,7 +367,7 @@ Partial Public Class FrmUK_Contract
       ErrorTab = tabDopInfo
       ' New documents need both the method and the date. When editing, having both empty only asks
       ' for confirmation, but having one without the other is an error.
-      If _userOperation = enumDocumentOperation.eDocumentOperation_New Then
+      If _userOperation = Action.Insert Then
         If cmbTYPE_DOC_PRED.Text.Trim.Length = 0 Or tbDATE_DOC_PRED.Text.Trim.Length = 0 Then
           ErrorControl = cmbTYPE_DOC_PRED : Throw New Exception("Укажите способ и дату представления резидентом документов для принятия на учет (принятие на обслуживание, внесения изменений в учетную информацию, снятия с учета) контракта.")
         End If
@@ -396,7 +396,7 @@ Partial Public Class FrmUK_Contract
 
         ' For a new document registered at this bank, the resident's submission date must equal
         ' the bank submission date in tbD_PRED.
-        If _userOperation = enumDocumentOperation.eDocumentOperation_New AndAlso
+        If _userOperation = Action.Insert AndAlso
           tbRegN1.Text.Trim & "/" & tbRegN2.Text.Trim = Common.gBankRegNumber AndAlso tbD_PRED.Text.Trim.Length > 0 Then
           If Common.FormatDateForEqual(tbDATE_DOC_PRED.Text.Trim) <> Common.FormatDateForEqual(tbD_PRED.Text.Trim) Then
             ErrorControl = tbDATE_DOC_PRED

@@ -17,7 +17,7 @@ Partial Public Class FrmUK_Credit
 
         ' View mode offers only R1 and DOP. Other modes add R2–R5 and 4512U, and these codes are
         ' what the combo returns as its value.
-        If _userOperation = UserOperation.View Then
+        If _userOperation = Action.View Then
             dtSec.Rows.Add("ВБК. Раздел I. Учетная информация", "R1")
             dtSec.Rows.Add("Справочная информация", "DOP")
         Else

@@ -349,7 +349,7 @@ Partial Public Class FrmUK_Credit
         Dim PS_Type As Integer = CInt(cmbContractCode.Text.Substring(0, 1))
         ' A new number is requested only while inserting; an existing record keeps its number. The
         ' initial-debt types are refilled in both cases.
-        If _userOperation = UserOperation.Insert Then
+        If _userOperation = Action.Insert Then
             Dim cmd As SqlClient.SqlCommand = Current.Sql.NewSqlCommand("dbo.MAKE_N_PS", CommandType.StoredProcedure)
             cmd.Parameters.AddWithValue("@BANK_ID", Current.Bank.ID)
             cmd.Parameters.AddWithValue("@TYPE", PS_Type)
@@ -597,14 +597,14 @@ Partial Public Class FrmUK_Credit
         ' pick.
         If ReadValutaName(tbKVALK.Text, VALNA, VALNB) = 0 Then
             tbNameValw.Text = VALNA
-            If _userOperation = UserOperation.Insert Then
+            If _userOperation = Action.Insert Then
                 cmbF2_R62_G1.Items.Clear()
                 cmbF2_R62_G1.Items.Add(tbKVALK.Text)
                 cmbF2_R62_G1.Text = ""
             End If
             FillLIBOR(tbKVALK.Text)
         Else
-            If _userOperation = UserOperation.Insert Then
+            If _userOperation = Action.Insert Then
                 cmbF2_R62_G1.Text = ""
                 tbNAMEV.Text = ""
             End If

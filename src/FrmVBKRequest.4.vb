@@ -157,14 +157,14 @@ Partial Public Class FrmVBKRequest
 #Region " Сведения о других участниках расчета "
 
     Private Sub bAdd_InPart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bAdd_InPart.Click
-        Using fInPart As New FrmXmlDoc_InPart(EDIT_TYPE.INSERTED, gvIN_PART, True)
+        Using fInPart As New FrmXmlDoc_InPart(Action.Insert, gvIN_PART, True)
             fInPart.ShowDialog()
         End Using
         gvIN_PART.Focus()
     End Sub
 
     Private Sub bEdit_InPart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bEdit_InPart.Click
-        Using fInPart As New FrmXmlDoc_InPart(EDIT_TYPE.EDITED, gvIN_PART, True)
+        Using fInPart As New FrmXmlDoc_InPart(Action.Edit, gvIN_PART, True)
             fInPart.ShowDialog()
         End Using
         gvIN_PART.Focus()
@@ -207,7 +207,7 @@ Partial Public Class FrmVBKRequest
 
     Private Sub gvIN_PART_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles gvIN_PART.CellDoubleClick
         If gvIN_PART.CurrentRow Is Nothing Then Exit Sub
-        Using fInPart As New FrmXmlDoc_InPart(EDIT_TYPE.EDITED, gvIN_PART, True)
+        Using fInPart As New FrmXmlDoc_InPart(Action.Edit, gvIN_PART, True)
             fInPart.ShowDialog()
         End Using
         gvIN_PART.Focus()

@@ -29,7 +29,7 @@ Public Class FrmXmlDoc_ListView
         If gridVBK.RowCount = 0 Then
             ' The load dialog is deferred until Load has finished, so the form is already on
             ' screen. An empty list prompts a load at once.
-            Me.BeginInvoke(New Action(Sub()
+            Me.BeginInvoke(New System.Action(Sub()
                                           Dim ddd As New FrmXmlDoc_PsLoad
                                           ddd.ShowDialog()
                                           Fill_VBK()

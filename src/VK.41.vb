@@ -56,6 +56,14 @@ Public Enum Action As Integer
     Insert = 0
     Edit = 1
     Delete = 2
+    Add = 0
+    Create = 0
+    AddRecord = 0
+    ACTION_ADD = 0
+    None = 0
+    Update = 1
+    UK_Novation = 3
+    View = 4
 End Enum
 
 Friend Structure SF_ARJError
