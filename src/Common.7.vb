@@ -522,6 +522,35 @@ Module constant
         FZ265 = 10
         U6062 = 11
         U6663 = 12
+        UKAZ_3260U_from_2014 = U3016
+        UKAZ_5025U_from_2023 = U6062
+        UKAZ_5034U_from_2023 = U6062
+        DateLow_V04 = U3016
+        DateLow_V10 = FZ265
+        DateLow_V11 = U6062
+        low4 = U3016
+        low11 = U6062
+        VK_20131007 = U3016
+        VK_20200101 = U4512
+        _014_с_04_03_2014 = U3016
+        _020_17_12_2024_с_01_01_2025 = U6663
+        _027_с_15_01_2016 = U3865
+        Pril4_603p_2013 = U3016
+        Pril4_603p_2014 = U3438
+        Dog = U3016
+        VBK_From_KredDogovor_v20 = U3016
+        VBK_From_KredDogovor_v30 = U3438
+        VbkIndef = U4512
+        VbkIndef_5fzVersion = FZ265
+        VbkIndef_6fzVersion = U6062
+        VbkIndef_7fzVersion = U6663
+        КР = U4512
+        ПС_пополнения_13_1 = U6062
+        ПС_пополнения_13_1_и_ВЭД_13_2 = U6663
+        U = FZ265
+        Z = U6062
+        v130049U = FZ265
+        v130111U = U6062
     End Enum
 
 End Module
