@@ -95,7 +95,7 @@ Public Class Frm211PR_ARJ_DETAILS
                 File.WriteAllText(s1, A, Encoding.Default)
             End If
 
-            If s1.Trim.Length > 0 Then GALDELIX.ShowByViewerFromReestr(s1.Trim, Me.Handle, False)
+            If s1.Trim.Length > 0 Then VK.ShowByViewerFromReestr(s1.Trim, Me.Handle, False)
         End If
 
     End Sub

@@ -138,7 +138,7 @@ Partial Public Class Frm321P
             If oDS.Tables(0).Rows.Count > 0 Then
                 strFileName = IO.Path.ChangeExtension(strFileName.Trim, VK.ExcelExt)
 
-                VK.ExportToExcel(oDS, True, strFileName, True)
+                GALDELIX.ExportToExcel(oDS, True, strFileName, True)
 
                 System.GC.Collect()
                 System.GC.WaitForPendingFinalizers()

@@ -195,7 +195,7 @@ Public Class Frm402ToExcel
                 ' If the procedure returns no result set, Tables(0) throws, and the catch below
                 ' reports it as a read error.
                 If DS_402.Tables(0).Rows.Count > 0 Then
-                    VK.ExportToExcel(DS_402, ChkIncludeHader.Checked, tbPathToDOC.Text.Trim, ChkOpenInExcel.Checked)
+                    GALDELIX.ExportToExcel(DS_402, ChkIncludeHader.Checked, tbPathToDOC.Text.Trim, ChkOpenInExcel.Checked)
                     GC.Collect()
                     GC.WaitForPendingFinalizers()
                 Else

@@ -474,7 +474,7 @@ Public Class Frm4512U_ESVT_ARJ
                         End Try
                     End If
                     '
-                    If Not GALDELIX.AddFolderToArjArchive(sNameFileARJ, sTempDirectoryPath, 0,
+                    If Not VK.AddFolderToArjArchive(sNameFileARJ, sTempDirectoryPath, 0,
                                                     "*.*", 0, Nothing, 0, True) Then
                         '-------------------------------------------------------------------------------------
                         Beep()

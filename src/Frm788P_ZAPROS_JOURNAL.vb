@@ -1353,13 +1353,13 @@ Public Class Frm788P_ZAPROS_JOURNAL
     End Function
 
     Private Sub btnShowReply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnShowReply.Click
-        GALDELIX.ShowByViewerFromReestr(tbReplyFile.Text.Trim, Me.Handle, False)
+        VK.ShowByViewerFromReestr(tbReplyFile.Text.Trim, Me.Handle, False)
     End Sub
 
     Private Sub btnShowReplyInDB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnShowReplyInDB.Click
         ' Set only after a stored notice has been written to a temp file.
         If strFULLNAME_FILE_FROM_DB_TEMP.Trim.Length > 0 Then
-            GALDELIX.ShowByViewerFromReestr(strFULLNAME_FILE_FROM_DB_TEMP.Trim, Me.Handle, False)
+            VK.ShowByViewerFromReestr(strFULLNAME_FILE_FROM_DB_TEMP.Trim, Me.Handle, False)
         End If
     End Sub
 

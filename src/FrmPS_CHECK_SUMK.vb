@@ -289,7 +289,7 @@ Public Class FrmPS_CHECK_SUMK
                 Dim FileName As String = SpecialDirectory.CreateTempFile("Превышение суммы." & VK.ExcelExt)
                 ' An empty file name ends the export without a message.
                 If FileName.Length = 0 Then Exit Sub
-                VK.ExportToExcel(Ds, True, FileName, True)
+                GALDELIX.ExportToExcel(Ds, True, FileName, True)
                 GC.Collect()
                 GC.WaitForPendingFinalizers()
             Else

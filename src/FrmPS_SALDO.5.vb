@@ -139,7 +139,7 @@ Partial Public Class FrmPS_SALDO
         DS_Residents.Clear()
         ' A nonzero result counts as failure. The list is cleared again to drop anything added
         ' before the failure, and search stays off.
-        If GALDELIX.Read_Residents(chkListResidents, DS_Residents, True, gr_id) <> 0 Then
+        If VK.Read_Residents(chkListResidents, DS_Residents, True, gr_id) <> 0 Then
             chkListResidents.Items.Clear()
             btnFindResident.Enabled = False
             Return

@@ -157,7 +157,7 @@ Partial Public Class FrmReportViewer
             End If
             ' This block runs after the signature choice above and overrides it. Without the
             ' second list, Section19 stays hidden even when signatures are enabled.
-            If Not VK.Check_PS_List2(MDI.CurrentID.BANK_ID, CInt(RESIDENT_ID), CInt(PS_ID)) Then
+            If Not GALDELIX.Check_PS_List2(MDI.CurrentID.BANK_ID, CInt(RESIDENT_ID), CInt(PS_ID)) Then
                 Report.Section17.SectionFormat.EnableSuppress = True
                 Report.Section22.SectionFormat.EnableSuppress = True
                 Report.Section24.SectionFormat.EnableSuppress = True

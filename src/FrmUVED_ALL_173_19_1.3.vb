@@ -282,10 +282,10 @@ Partial Public Class FrmUVED_ALL_173_19_1
 
         ' AndAlso skips the table step when replacement fails. Any failure returns before the
         ' cleanup at the end, so the temp copy stays on disk.
-        If VK.ReplaceInWordDocStruct(strFileTemp, aStructReplWord, True) = 0 AndAlso Set_173_19_1_Table(strFileTemp, intRowIndex) Then
+        If GALDELIX.ReplaceInWordDocStruct(strFileTemp, aStructReplWord, True) = 0 AndAlso Set_173_19_1_Table(strFileTemp, intRowIndex) Then
             ' A print failure returns before saving and logging, so that row is neither saved nor
             ' logged.
-            If chkboxToPrint.Checked AndAlso VK.PrintWordDoc(strFileTemp, True) <> 0 Then
+            If chkboxToPrint.Checked AndAlso GALDELIX.PrintWordDoc(strFileTemp, True) <> 0 Then
                 Return False
             End If
 
@@ -319,7 +319,7 @@ Partial Public Class FrmUVED_ALL_173_19_1
                     strFilePdf = strFilePdf.Replace(".DOC", ".PDF")
                     ' A failed PDF export only shows a message. The function still goes on to log
                     ' the notice and returns True.
-                    If VK.ExportWordDocToPDF(strFileTemp, True, strFilePdf) <> 0 Then
+                    If GALDELIX.ExportWordDocToPDF(strFileTemp, True, strFilePdf) <> 0 Then
                         MsgBox("Ошибка при копировании из каталога временных файлов файла " & vbCrLf & strFileTemp & vbCrLf & "в каталог для писем и уведомлений в файл " & vbCrLf & strFilePdf, MsgBoxStyle.Exclamation, "Сообщение об ошибке")
                     End If
                 End If
@@ -454,7 +454,7 @@ Partial Public Class FrmUVED_ALL_173_19_1
 
             Set_Find_Replace_StuctArray(GridDoc.CurrentRowIndex)
 
-            If VK.ReplaceInWordDocStruct(strFile, aStructReplWord, True) = 0 AndAlso Set_173_19_1_Table(strFile, GridDoc.CurrentRowIndex) Then
+            If GALDELIX.ReplaceInWordDocStruct(strFile, aStructReplWord, True) = 0 AndAlso Set_173_19_1_Table(strFile, GridDoc.CurrentRowIndex) Then
                 ' The preview file is left in place for the viewer.
                 VK.ShowByViewerFromReestr(strFile, Me.Handle, False)
             End If

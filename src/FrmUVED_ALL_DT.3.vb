@@ -254,13 +254,13 @@ Partial Public Class FrmUVED_ALL_DT
         ' необходимо заполнить массив структур на поиск/замены в ворд документе уведомления
         Set_Find_Replace_StuctArray(intRowIndex)
         ' заменить текстовые данные в уведомлении по шаблону из массива структур
-        If VK.ReplaceInWordDocStruct(strFilePathTempFileNameUved, aStructReplWord, True) = 0 Then
+        If GALDELIX.ReplaceInWordDocStruct(strFilePathTempFileNameUved, aStructReplWord, True) = 0 Then
 
             If Set_DT_Table(strFilePathTempFileNameUved, intRowIndex) Then
                 'печать уведомления, если пользователь просил печать
                 If chkboxToPrint.Checked Then
                     ' A print failure ends this row before saving or logging.
-                    If VK.PrintWordDoc(strFilePathTempFileNameUved, True) <> 0 Then
+                    If GALDELIX.PrintWordDoc(strFilePathTempFileNameUved, True) <> 0 Then
                         flagRes = False
                         Exit Function
                     End If
@@ -300,7 +300,7 @@ Partial Public Class FrmUVED_ALL_DT
                         strFilePathFileNameLetterPDF = strFilePathFileNameLetterPDF.Replace(".DOC", ".PDF")
                         ' A failed PDF export only shows a message and the row still counts as a
                         ' success.
-                        If VK.ExportWordDocToPDF(strFilePathTempFileNameUved, True, strFilePathFileNameLetterPDF) <> 0 Then
+                        If GALDELIX.ExportWordDocToPDF(strFilePathTempFileNameUved, True, strFilePathFileNameLetterPDF) <> 0 Then
                             MsgBox("Ошибка при копировании из каталога временных файлов файла " + vbNewLine + strFilePathTempFileNameUved + vbNewLine + _
                                    "в каталог для писем и уведомлений в файл " + vbNewLine + strFilePathFileNameLetterPDF, vbExclamation, "Сообщение об ошибке")
                         End If
@@ -452,7 +452,7 @@ Partial Public Class FrmUVED_ALL_DT
                 ' необходимо заполнить массив структур на поиск/замены в ворд документе уведомления
                 Set_Find_Replace_StuctArray(GridDoc.CurrentRowIndex)
                 ' заменить текстовые данные в уведомлении по шаблону из массива структур
-                If VK.ReplaceInWordDocStruct(strFilePathFileNameLetterPreview, aStructReplWord, True) = 0 Then
+                If GALDELIX.ReplaceInWordDocStruct(strFilePathFileNameLetterPreview, aStructReplWord, True) = 0 Then
                     If Set_DT_Table(strFilePathFileNameLetterPreview, GridDoc.CurrentRowIndex) Then
                         ' The preview file is not deleted afterwards so the external viewer can
                         ' keep it open.

@@ -511,7 +511,7 @@ Partial Public Class FrmUVED_ALL_RUB
                 If Set_OPL_Table(sDstFileName, GridDoc.CurrentRowIndex) Then
                     ' The preview file is not deleted afterwards, because the viewer keeps using
                     ' it.
-                    GALDELIX.ShowByViewerFromReestr(sDstFileName, Me.Handle, False) 'просмотр 
+                    VK.ShowByViewerFromReestr(sDstFileName, Me.Handle, False) 'просмотр 
                 End If
             End If
         End If

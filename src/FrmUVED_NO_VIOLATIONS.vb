@@ -751,7 +751,7 @@ Public Class FrmUVED_NO_VIOLATIONS
         '   3/ Необходимое действие после записи в документ Word всей необходимой информации 
         '
 
-        If VK.ReplaceInWordDocStruct(strTmpFileName_FULL, aStructReplWord, True) = 0 Then
+        If GALDELIX.ReplaceInWordDocStruct(strTmpFileName_FULL, aStructReplWord, True) = 0 Then
             '--------------------------------------------------
             '   Печать
             '--------------------------------------------------
@@ -759,7 +759,7 @@ Public Class FrmUVED_NO_VIOLATIONS
                 ' Steps run in the order print, file, journal. A failed print returns False before
                 ' the file and journal steps, and the temporary file stays until the next run for
                 ' the same name deletes it at the start.
-                If VK.PrintWordDoc(strTmpFileName_FULL, True) <> 0 Then
+                If GALDELIX.PrintWordDoc(strTmpFileName_FULL, True) <> 0 Then
                     Return False
                 End If
             End If
@@ -810,7 +810,7 @@ Public Class FrmUVED_NO_VIOLATIONS
 
                     ' A failed PDF export only shows a message. The row is not failed, and the
                     ' journal step below still runs.
-                    If VK.ExportWordDocToPDF(strTmpFileName_FULL, True, PDF_FULL_FILE_NAME) <> 0 Then
+                    If GALDELIX.ExportWordDocToPDF(strTmpFileName_FULL, True, PDF_FULL_FILE_NAME) <> 0 Then
                         MsgBox("Ошибка при копировании из каталога временных файлов файла " & vbNewLine &
                                    strTmpFileName_FULL & vbNewLine &
                                    "в каталог для писем и уведомлений в файл " & vbNewLine & PDF_FULL_FILE_NAME, MsgBoxStyle.Exclamation, "Сообщение об ошибке")
@@ -950,7 +950,7 @@ Public Class FrmUVED_NO_VIOLATIONS
             Me.Set_Find_Replace_StuctArray(GridDoc.CurrentRowIndex)
             '-----------------------------------------------------------------------
 
-            If VK.ReplaceInWordDocStruct(strTmpFileName, Me.aStructReplWord, True) = 0 Then
+            If GALDELIX.ReplaceInWordDocStruct(strTmpFileName, Me.aStructReplWord, True) = 0 Then
                 ' The filled preview is opened and left on disk; it is removed together with the
                 ' preview folder on closing.
                 VK.ShowByViewerFromReestr(strTmpFileName, Me.Handle, False)

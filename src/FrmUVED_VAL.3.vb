@@ -175,12 +175,12 @@ Partial Public Class FrmUVED_VAL
 
         ' This code treats a zero return from the VK calls as success and anything else as
         ' failure.
-        If VK.ReplaceInWordDocStruct(strTempFilePath_Msg, aStructReplWord, True) = 0 Then
+        If GALDELIX.ReplaceInWordDocStruct(strTempFilePath_Msg, aStructReplWord, True) = 0 Then
 
             If chkboxToPrint.Checked Then
                 'Собираемся печатать только при наличии на форме отметки печатать файлы уведомлений.
 
-                If VK.PrintWordDoc(strTempFilePath_Msg, True) = 0 Then
+                If GALDELIX.PrintWordDoc(strTempFilePath_Msg, True) = 0 Then
                     'отправили на печать
                 Else
                     FnResult = False
@@ -236,7 +236,7 @@ Partial Public Class FrmUVED_VAL
                     strName_Msg_File_PDF = strName_Msg_File_PDF.Replace(".DOC", ".PDF")
                     ' A failed PDF export only shows a message. The row still goes on to logging
                     ' and is counted as successful.
-                    If VK.ExportWordDocToPDF(strTempFilePath_Msg, True, strName_Msg_File_PDF) <> 0 Then
+                    If GALDELIX.ExportWordDocToPDF(strTempFilePath_Msg, True, strName_Msg_File_PDF) <> 0 Then
                         MsgBox("Ошибка при копировании из каталога временных файлов файла " & vbCrLf & strTempFilePath_Msg & _
                                vbCrLf & "в каталог для писем и уведомлений в файл " & vbCrLf & strName_Msg_File_PDF, MsgBoxStyle.Exclamation, "Сообщение об ошибке")
                     End If
@@ -416,7 +416,7 @@ Private Sub Preview()
         ' as the produced notification.
         Set_Find_Replace_StuctArray(GridDoc.CurrentRowIndex)
 
-        If VK.ReplaceInWordDocStruct(strName_Msg, aStructReplWord, True) = 0 Then
+        If GALDELIX.ReplaceInWordDocStruct(strName_Msg, aStructReplWord, True) = 0 Then
 
             'Показать подготовленный документ на просмотр!
             VK.ShowByViewerFromReestr(strName_Msg, Me.Handle, False)

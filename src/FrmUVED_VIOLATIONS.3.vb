@@ -268,11 +268,11 @@ Partial Public Class FrmUVED_VIOLATIONS
         ' Передаем в процедуру название и значение реквизита
         Set_Find_Replace_StuctArray(intRowIndex)
         intRes_FillT = 0
-        intRes_Repl = VK.ReplaceInWordDocStruct(strTempFileWithPath, aStructReplWord, True)
+        intRes_Repl = GALDELIX.ReplaceInWordDocStruct(strTempFileWithPath, aStructReplWord, True)
         '---------------
         If intRes_Repl = 0 Then
             Set_Find_FillTable_StuctArray(intRowIndex)
-            intRes_FillT = VK.FillTableInWordDoc(strTempFileWithPath, aStructFillTableWord, True)
+            intRes_FillT = GALDELIX.FillTableInWordDoc(strTempFileWithPath, aStructFillTableWord, True)
         End If
 
         If intRes_Repl = 0 And intRes_FillT = 0 Then
@@ -280,7 +280,7 @@ Partial Public Class FrmUVED_VIOLATIONS
             If chkboxToPrint.Checked = True Then
                 ' A print failure ends this row before saving and logging, and the temp file is
                 ' left in place.
-                If VK.PrintWordDoc(strTempFileWithPath, True) <> 0 Then
+                If GALDELIX.PrintWordDoc(strTempFileWithPath, True) <> 0 Then
                     retFunction = False
                     Return retFunction
                 End If
@@ -315,7 +315,7 @@ Partial Public Class FrmUVED_VIOLATIONS
 
                     ' A failed export only shows a message. The row still goes on to logging and
                     ' is returned as made.
-                    If VK.ExportWordDocToPDF(strTempFileWithPath, True, NamePDF) <> 0 Then
+                    If GALDELIX.ExportWordDocToPDF(strTempFileWithPath, True, NamePDF) <> 0 Then
                         MsgBox("Ошибка при копировании из каталога временных файлов файла " & ControlChars.NewLine & strTempFileWithPath & ControlChars.NewLine & "в каталог для писем и уведомлений в файл " & ControlChars.NewLine & NamePDF, vbOKOnly + vbExclamation, "Сообщение об ошибке")
                     End If
 
@@ -465,11 +465,11 @@ Partial Public Class FrmUVED_VIOLATIONS
         Set_Find_Replace_StuctArray(GridDoc.CurrentRowIndex)
 
         intRes_Repl = 0
-        intRes_Repl = VK.ReplaceInWordDocStruct(strTempFile, aStructReplWord, True)
+        intRes_Repl = GALDELIX.ReplaceInWordDocStruct(strTempFile, aStructReplWord, True)
         ' --------------
         If intRes_Repl = 0 Then
             Set_Find_FillTable_StuctArray(GridDoc.CurrentRowIndex)
-            intRes_FillT = VK.FillTableInWordDoc(strTempFile, aStructFillTableWord, True)
+            intRes_FillT = GALDELIX.FillTableInWordDoc(strTempFile, aStructFillTableWord, True)
         End If
 
         If intRes_Repl = 0 And intRes_FillT = 0 Then
