@@ -274,7 +274,7 @@ Partial Public Class Frm402
         Try
             StrSql = " SELECT [dbo].[F402_BANKS_COUNT]   (@UID,@YEAR,@MONTH) AS COUNT"
             Dim daQuery As New SqlDataAdapter(StrSql, gConString)
-            daQuery.SelectCommand.Parameters.AddWithValue("@UID", gUserID)
+            daQuery.SelectCommand.Parameters.AddWithValue("@UID", BCCAS.Current.User.UID)
             daQuery.SelectCommand.Parameters.AddWithValue("@YEAR", sYear.Trim)
             daQuery.SelectCommand.Parameters.AddWithValue("@MONTH", sMonth.Trim)
             daQuery.Fill(dsFilial)

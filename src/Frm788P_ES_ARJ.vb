@@ -1088,7 +1088,7 @@ Public Class Frm788P_ES_ARJ
         End If
 
         ' Audit users may view the list, but the build button is turned off for them.
-        If gUser.IsAUDIT() Then
+        If BCCAS.Current.User.IsAUDIT Then
             Me.btnMakeFile.Enabled = False
         End If
 
@@ -1170,7 +1170,7 @@ Public Class Frm788P_ES_ARJ
 
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
         Try
-            sSQL = "EXECUTE P788_ES_ARJ_INSERT @BANK_ID	    = " & gUser.Bank.ID_BankDepartment
+            sSQL = "EXECUTE P788_ES_ARJ_INSERT @BANK_ID	    = " & gBANK_ID
             ' NUM_F is cut from fixed positions of the name built by MakeARJFileName. "ARHNALKO_"
             ' fills 0–8, the registration parts fill 9–12 and 14–17, and the date fills 19–26,
             ' with underscores at 13, 18 and 27. That puts the three number digits at 28–30. Any
@@ -1183,7 +1183,7 @@ Public Class Frm788P_ES_ARJ
             ' into the command text.
             sSQL = sSQL & ",  @ARJ_FILENAME = @ARJ_FILENAME_VALUE"
             sSQL = sSQL & ",  @ARJ_PATH     = @ARJ_PATH_VALUE"
-            sSQL = sSQL & ",  @UID	        = " & gUser.UID
+            sSQL = sSQL & ",  @UID	        = " & BCCAS.Current.User.UID
             sSQL = sSQL & ",  @FILE_ID	    = 0 "
             sSQL = sSQL & ",  @RC           = 0"
 
@@ -1269,7 +1269,7 @@ Public Class Frm788P_ES_ARJ
             sSQL = sSQL & ",  @ND              = @ND_VALUE"
             sSQL = sSQL & ",  @ES		       = @ES_VALUE"
             sSQL = sSQL & ",  @STATUS_CHECK	   = NULL"
-            sSQL = sSQL & ",  @UID	           = " & gUser.UID
+            sSQL = sSQL & ",  @UID	           = " & BCCAS.Current.User.UID
             sSQL = sSQL & ",  @RC              = 0"
 
             Dim myDataAdapter As New SqlClient.SqlDataAdapter(sSQL, gConString)
