@@ -180,3 +180,45 @@ Partial Module Common
     End Sub
 
 End Module
+
+''' <summary>Состояние формы-владельца грида (PositionInGrid).</summary>
+Public Enum TPSt As Integer
+    Visible = 0
+    Active = 1
+End Enum
+
+''' <summary>TypePrint of FrmReportViewer.Print_*: 0 - show in the viewer, 1 - print, 2 - save to a file.</summary>
+Public Enum prmReportType As Integer
+    printReport = 1
+    SaveToFile = 2
+End Enum
+
+''' <summary>
+''' Answer of the violations check of a confirming-documents certificate (the DialogResult of
+''' FrmListViolations_SPR_CONFIRM): add the violations to the passport, or cancel the saving.
+''' </summary>
+Public Enum CConfirmCheckPassport As Integer
+    CorrespondPassport = DialogResult.OK
+    Violation = DialogResult.Abort
+End Enum
+
+''' <summary>
+''' Duplicate check of a change number in section I: func is True for another grid row (not row i)
+''' whose D123 holds the same number npp_mod.
+''' </summary>
+Public Class ModNumberCheck
+    Public npp_mod As Integer
+    Public i As Integer
+
+    Public Sub New(ByVal prev As ModNumberCheck)
+        If prev IsNot Nothing Then
+            npp_mod = prev.npp_mod
+            i = prev.i
+        End If
+    End Sub
+
+    Public Function func(ByVal row As DataGridViewRow) As Boolean
+        Dim n As Integer
+        Return row.Index <> i AndAlso Integer.TryParse(If(row.Cells("D123").Value, "").ToString(), n) AndAlso n = npp_mod
+    End Function
+End Class
