@@ -1,0 +1,455 @@
+' Stands in for Microsoft SQL Server's database BCC_2240: its stored procedures answered generically from one
+' in-memory table per entity (the name before the verb), saved to a data file after each change.
+' procedures.tsv names per procedure what its name does not say; seed.tsv holds the first rows.
+Imports System.Reflection
+
+''' <summary>What one call answers.</summary>
+Public Class CallResult
+    Public ReadOnly Sets As New List(Of ResultSet)
+    Public Status As Integer
+    Public ReadOnly Outputs As New Dictionary(Of String, Object)
+    Public IsFunction As Boolean
+    Public FunctionValue As Object = DBNull.Value
+    Public FunctionType As TdsType
+End Class
+
+Public Class SqlStore
+    Public Const DatabaseName As String = "BCC_2240"
+    Public ReadOnly DataFile As String
+
+    Private Class ProcInfo
+        Public Table As String
+        Public Key As String
+        Public Sets As New List(Of List(Of String))
+    End Class
+
+    Private Class Table
+        Public ReadOnly Columns As New List(Of String)
+        Public Rows As New List(Of Dictionary(Of String, Object))
+    End Class
+
+    Private tables As New Dictionary(Of String, Table)(StringComparer.OrdinalIgnoreCase)
+    Private ReadOnly procs As New Dictionary(Of String, ProcInfo)(StringComparer.OrdinalIgnoreCase)
+    Private ReadOnly keys As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
+    Private ReadOnly gate As New Object()
+    Private snapshot As Dictionary(Of String, Table)
+    Private snapshotOwner As Object
+
+    Private Shared ReadOnly Verbs As String() = {"SELECT", "SEL", "INSERT", "UPDATE", "DELETE", "CLOSE", "AUTHORISE"}
+
+    Public Sub New(folder As String)
+        DataFile = Path.Combine(folder, DatabaseName & ".tsv")
+        For Each line In Resource("procedures.tsv")
+            If line.StartsWith("#") OrElse line.Trim() = "" Then Continue For
+            Dim f = line.Split(ControlChars.Tab)
+            Dim p As New ProcInfo With {.Table = f(1), .Key = f(2)}
+            If f.Length > 3 AndAlso f(3) <> "" Then
+                For Each part In f(3).Split("|"c)
+                    p.Sets.Add(part.Split(","c).Where(Function(x) x <> "").ToList())
+                Next
+            End If
+            procs(f(0)) = p
+            Dim ent = If(p.Table <> "", p.Table, Split(f(0)).Item1)
+            If p.Key <> "" AndAlso ent <> "" Then keys(ent) = p.Key
+        Next
+        If File.Exists(DataFile) Then
+            tables = Load(File.ReadAllLines(DataFile, Encoding.UTF8))
+        Else
+            tables = Load(Resource("seed.tsv"))
+            Save()
+        End If
+    End Sub
+
+    Private Shared Function Resource(name As String) As String()
+        Using s = Assembly.GetExecutingAssembly().GetManifestResourceStream(name), r As New StreamReader(s, Encoding.UTF8)
+            Return r.ReadToEnd().Split({ControlChars.Lf}, StringSplitOptions.None).Select(Function(l) l.TrimEnd(ControlChars.Cr)).ToArray()
+        End Using
+    End Function
+
+    ''' <summary>The entity (name before the verb) and the verb of a procedure name.</summary>
+    Private Shared Function Split(name As String) As Tuple(Of String, String)
+        Dim t = name.Split("_"c)
+        For i = 1 To t.Length - 1
+            If Verbs.Contains(t(i)) Then Return Tuple.Create(String.Join("_", t.Take(i)), t(i))
+        Next
+        Return Tuple.Create("", "")
+    End Function
+
+    ' ---------------------------------------------------------------- calls
+
+    Public Function [Call](name As String, args As List(Of SqlArg)) As CallResult
+        SyncLock gate
+            Dim res As New CallResult()
+            If CallFunction(name, args, res) Then Return res
+            Dim info As ProcInfo = Nothing
+            procs.TryGetValue(name, info)
+            If info Is Nothing Then info = New ProcInfo With {.Table = ""}
+            Dim sv = Split(name)
+            Dim tableName = If(info.Table <> "", info.Table, sv.Item1)
+            Dim verb = sv.Item2
+            Dim passed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+            For Each a In args
+                If Not a.Name.StartsWith("#") Then passed(a.Name) = a.Value
+            Next
+            Dim key As String = Nothing
+            If tableName <> "" Then keys.TryGetValue(tableName, key)
+            Dim t As Table = Nothing
+            If tableName <> "" AndAlso Not tables.TryGetValue(tableName, t) Then t = New Table()
+            Dim current As Dictionary(Of String, Object) = Nothing
+            Dim newKey As Object = Nothing
+
+            Select Case verb
+                Case "SELECT", "SEL"
+                    Dim rows = t.Rows.Where(Function(r) Matches(r, passed, t)).ToList()
+                    Dim cols As New List(Of String)
+                    If info.Sets.Count > 0 Then cols.AddRange(info.Sets(0))
+                    cols.AddRange(t.Columns.Where(Function(c) Not cols.Contains(c, StringComparer.OrdinalIgnoreCase)))
+                    If cols.Count = 0 Then cols.Add("RC")
+                    Dim rs As New ResultSet()
+                    rs.Columns.AddRange(cols)
+                    For Each r In rows
+                        rs.Rows.Add(cols.Select(Function(c) Cell(r, c)).ToArray())
+                    Next
+                    res.Sets.Add(rs)
+                    current = rows.FirstOrDefault()
+                Case "INSERT"
+                    current = New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+                    For Each kv In passed
+                        If Not IsStatus(kv.Key) Then current(kv.Key) = kv.Value
+                    Next
+                    If key IsNot Nothing Then
+                        Dim max = 0L
+                        For Each r In t.Rows
+                            Dim v = Cell(r, key)
+                            Dim n As Long
+                            If Not TypeOf v Is DBNull AndAlso Long.TryParse(TdsType.ToText(v), n) Then max = Math.Max(max, n)
+                        Next
+                        newKey = CInt(max + 1)
+                        current(key) = newKey
+                    End If
+                    AddRow(tableName, t, current)
+                Case "UPDATE", "DELETE", "CLOSE", "AUTHORISE"
+                    Dim rows = t.Rows.Where(Function(r) IsKeyRow(r, passed, key)).ToList()
+                    For Each r In rows
+                        Select Case verb
+                            Case "UPDATE"
+                                For Each kv In passed
+                                    If Not IsStatus(kv.Key) Then r(kv.Key) = kv.Value : AddColumn(t, kv.Key)
+                                Next
+                            Case "DELETE"
+                                t.Rows.Remove(r)
+                            Case "CLOSE"
+                                If passed.ContainsKey("PR_CLOSE") Then r("PR_CLOSE") = passed("PR_CLOSE") : AddColumn(t, "PR_CLOSE")
+                            Case "AUTHORISE"
+                                Dim authorised = passed.ContainsKey("AUTHORISE") AndAlso Not TypeOf passed("AUTHORISE") Is DBNull AndAlso TdsType.ToBool(passed("AUTHORISE"))
+                                r("D_AUTHORISE") = If(authorised, CObj(Now), DBNull.Value) : AddColumn(t, "D_AUTHORISE")
+                        End Select
+                    Next
+                    If rows.Count > 0 Then Save()
+                    current = rows.FirstOrDefault()
+            End Select
+
+            ' Every other result set, and every set of the other verbs, is one row of the status answer.
+            Dim firstExtra = If(verb = "SELECT" OrElse verb = "SEL", 1, 0)
+            For s = firstExtra To info.Sets.Count - 1
+                Dim rs As New ResultSet()
+                rs.Columns.AddRange(info.Sets(s))
+                rs.Rows.Add(info.Sets(s).Select(Function(c) Answer(c, key, newKey, current, passed)).ToArray())
+                res.Sets.Add(rs)
+            Next
+            If res.Sets.Count = 0 Then
+                Dim rs As New ResultSet()
+                rs.Columns.Add("RC")
+                rs.Rows.Add(New Object() {0})
+                res.Sets.Add(rs)
+            End If
+            For Each a In args.Where(Function(x) x.IsOutput)
+                res.Outputs(a.Name) = Answer(a.Name, key, newKey, current, passed)
+            Next
+            Return res
+        End SyncLock
+    End Function
+
+    ''' <summary>The value an answer column or output parameter gets: the new key, RC = 0, empty messages,
+    ''' else the row's value or what was passed.</summary>
+    Private Shared Function Answer(column As String, key As String, newKey As Object, row As Dictionary(Of String, Object), passed As Dictionary(Of String, Object)) As Object
+        If newKey IsNot Nothing AndAlso column.Equals(key, StringComparison.OrdinalIgnoreCase) Then Return newKey
+        If column.Equals("RC", StringComparison.OrdinalIgnoreCase) Then Return 0
+        If IsMessage(column) Then Return ""
+        If row IsNot Nothing AndAlso row.ContainsKey(column) Then Return row(column)
+        If passed.ContainsKey(column) Then Return passed(column)
+        Return DBNull.Value
+    End Function
+
+    Private Shared Function IsMessage(name As String) As Boolean
+        Dim n = name.ToUpperInvariant()
+        Return n.Contains("ERR") OrElse n.Contains("MSG") OrElse n.Contains("MESSAGE")
+    End Function
+
+    Private Shared Function IsStatus(name As String) As Boolean
+        Return name.Equals("RC", StringComparison.OrdinalIgnoreCase) OrElse name.Equals("RETURN_VALUE", StringComparison.OrdinalIgnoreCase) OrElse IsMessage(name)
+    End Function
+
+    Private Shared Function Cell(r As Dictionary(Of String, Object), column As String) As Object
+        Dim v As Object = Nothing
+        If r.TryGetValue(column, v) AndAlso v IsNot Nothing Then Return v
+        Return DBNull.Value
+    End Function
+
+    ''' <summary>A row matches when every passed, non-NULL parameter that is a column of the table has its value.</summary>
+    Private Shared Function Matches(r As Dictionary(Of String, Object), passed As Dictionary(Of String, Object), t As Table) As Boolean
+        For Each kv In passed
+            If TypeOf kv.Value Is DBNull OrElse kv.Value Is Nothing Then Continue For
+            If Not t.Columns.Contains(kv.Key, StringComparer.OrdinalIgnoreCase) Then Continue For
+            If Normal(Cell(r, kv.Key)) <> Normal(kv.Value) Then Return False
+        Next
+        Return True
+    End Function
+
+    ''' <summary>The row of the passed key; without a known key, the row of every passed *_ID.</summary>
+    Private Shared Function IsKeyRow(r As Dictionary(Of String, Object), passed As Dictionary(Of String, Object), key As String) As Boolean
+        If key IsNot Nothing AndAlso passed.ContainsKey(key) Then Return Normal(Cell(r, key)) = Normal(passed(key))
+        Dim any = False
+        For Each kv In passed
+            If Not kv.Key.EndsWith("_ID", StringComparison.OrdinalIgnoreCase) OrElse Not r.ContainsKey(kv.Key) Then Continue For
+            If Normal(r(kv.Key)) <> Normal(kv.Value) Then Return False
+            any = True
+        Next
+        Return any
+    End Function
+
+    ''' <summary>A value as text for comparing: numbers without trailing zeros, dates as yyyyMMdd HH:mm:ss.</summary>
+    Private Shared Function Normal(v As Object) As String
+        If v Is Nothing OrElse TypeOf v Is DBNull Then Return ChrW(0)
+        If TypeOf v Is Date Then Return TdsType.ToText(v)
+        Dim s = TdsType.ToText(v).Trim()
+        Dim d As Decimal
+        If Decimal.TryParse(s, NumberStyles.Float, CultureInfo.InvariantCulture, d) Then Return (d / 1.0000000000000000000000000000D).ToString(CultureInfo.InvariantCulture)
+        If Text.RegularExpressions.Regex.IsMatch(s, "^\d{8}( \d{2}:\d{2}(:\d{2})?)?$") Then Return TdsType.ToText(TdsType.ToDate(s))
+        Return s.ToUpperInvariant()
+    End Function
+
+    Private Shared Sub AddColumn(t As Table, column As String)
+        If Not t.Columns.Contains(column, StringComparer.OrdinalIgnoreCase) Then t.Columns.Add(column)
+    End Sub
+
+    Private Sub AddRow(name As String, t As Table, row As Dictionary(Of String, Object))
+        For Each c In row.Keys
+            AddColumn(t, c)
+        Next
+        t.Rows.Add(row)
+        tables(name) = t
+        Save()
+    End Sub
+
+    ' ---------------------------------------------------------------- scalar functions (notes/db.md §1.2, §6)
+
+    Private Function CallFunction(name As String, args As List(Of SqlArg), res As CallResult) As Boolean
+        Dim v As Object
+        Dim type As New TdsType(TdsType.INTN, 4)
+        Select Case name
+            Case "DATE_ADD_WORK_DAYS"
+                v = AddWorkDays(ToDate(Arg(args, "DATE", 2)), CInt(Arg(args, "N_DAYS", 1, "WORK_DAYS_COUNT")))
+                type = New TdsType(TdsType.DATETIMN, 8)
+            Case "DATE_MINUS_WORK_DAYS_DATETIME"
+                v = AddWorkDays(ToDate(Arg(args, "DATE", 2)), -CInt(Arg(args, "N_DAYS", 1)))
+                type = New TdsType(TdsType.DATETIMN, 8)
+            Case "DATE_DIFF_WORK_DAYS"
+                v = WorkDaysBetween(ToDate(Arg(args, "DATE_START", 1)), ToDate(Arg(args, "DATE_END", 2)))
+            Case "VALUTA_LAST_DATEK"
+                v = Today
+                type = New TdsType(TdsType.DATETIMN, 8)
+            Case "F402_BANKS_COUNT"
+                Dim banks As Table = Nothing
+                v = If(tables.TryGetValue("BANKS", banks), banks.Rows.Count, 0)
+            Case "OPLATA_LOGIC_CHECK_DOUBLE"
+                v = ""
+                type = New TdsType(TdsType.NVARCHAR, 8000)
+            Case "DEF_RASPRED_OPLATA", "DEF_RASPRED_OPLATA_VOZV", "DEF_RASPRED_PD", "XML_VBK_ZAPROS_DFMVK_DETAILS_GET_ZAPROS_STATUS"
+                v = 0
+            Case Else
+                Return False
+        End Select
+        res.IsFunction = True
+        res.FunctionValue = v
+        res.FunctionType = type
+        Return True
+    End Function
+
+    Private Shared Function Arg(args As List(Of SqlArg), name As String, position As Integer, Optional otherName As String = Nothing) As Object
+        Dim a = args.FirstOrDefault(Function(x) x.Name = name OrElse x.Name = otherName)
+        If a Is Nothing Then a = args.FirstOrDefault(Function(x) x.Name = "#" & position)
+        If a Is Nothing OrElse TypeOf a.Value Is DBNull Then Throw New ArgumentException("Function parameter @" & name & " was not supplied.")
+        Return a.Value
+    End Function
+
+    Private Shared Function ToDate(v As Object) As Date
+        Return TdsType.ToDate(v)
+    End Function
+
+    Private Shared Function IsWorkDay(d As Date) As Boolean
+        Return d.DayOfWeek <> DayOfWeek.Saturday AndAlso d.DayOfWeek <> DayOfWeek.Sunday
+    End Function
+
+    ''' <summary>The date n working days after (n &lt; 0: before) the given one.</summary>
+    Public Shared Function AddWorkDays(d As Date, n As Integer) As Date
+        Dim stepDays = Math.Sign(n)
+        While n <> 0
+            d = d.AddDays(stepDays)
+            If IsWorkDay(d) Then n -= stepDays
+        End While
+        Return d
+    End Function
+
+    ''' <summary>The working days after the start up to and including the end (negative when the end is earlier).</summary>
+    Public Shared Function WorkDaysBetween(start As Date, [end] As Date) As Integer
+        Dim sign = If([end] >= start, 1, -1)
+        Dim a = If(sign > 0, start.Date, [end].Date), b = If(sign > 0, [end].Date, start.Date)
+        Dim count = 0
+        Dim d = a.AddDays(1)
+        While d <= b
+            If IsWorkDay(d) Then count += 1
+            d = d.AddDays(1)
+        End While
+        Return sign * count
+    End Function
+
+    ' ---------------------------------------------------------------- transactions
+
+    Public Sub Begin(owner As Object)
+        SyncLock gate
+            snapshot = Copy(tables)
+            snapshotOwner = owner
+        End SyncLock
+    End Sub
+
+    Public Sub Commit(owner As Object)
+        SyncLock gate
+            If snapshotOwner Is owner Then snapshot = Nothing : snapshotOwner = Nothing
+        End SyncLock
+    End Sub
+
+    Public Sub Rollback(owner As Object)
+        SyncLock gate
+            If snapshotOwner IsNot owner OrElse snapshot Is Nothing Then Return
+            tables = snapshot
+            snapshot = Nothing : snapshotOwner = Nothing
+            Save()
+        End SyncLock
+    End Sub
+
+    Private Shared Function Copy(source As Dictionary(Of String, Table)) As Dictionary(Of String, Table)
+        Dim result As New Dictionary(Of String, Table)(StringComparer.OrdinalIgnoreCase)
+        For Each kv In source
+            Dim t As New Table()
+            t.Columns.AddRange(kv.Value.Columns)
+            t.Rows = kv.Value.Rows.Select(Function(r) New Dictionary(Of String, Object)(r, StringComparer.OrdinalIgnoreCase)).ToList()
+            result(kv.Key) = t
+        Next
+        Return result
+    End Function
+
+    ' ---------------------------------------------------------------- data file
+    ' [TABLE], then a header of COLUMN:type (i int, l bigint, n decimal, f float, b bit, d datetime, g guid,
+    ' x binary as base64, s text), then one line per row; \N is NULL; \\ \t \n \r escape text.
+
+    Private Shared Function Load(lines As String()) As Dictionary(Of String, Table)
+        Dim result As New Dictionary(Of String, Table)(StringComparer.OrdinalIgnoreCase)
+        Dim t As Table = Nothing
+        Dim types As String() = Nothing
+        For Each line In lines
+            If line = "" OrElse line.StartsWith("#") Then Continue For
+            If line.StartsWith("[") AndAlso line.EndsWith("]") Then
+                t = New Table()
+                result(line.Substring(1, line.Length - 2)) = t
+                types = Nothing
+            ElseIf types Is Nothing Then
+                Dim header = line.Split(ControlChars.Tab)
+                t.Columns.AddRange(header.Select(Function(h) h.Split(":"c)(0)))
+                types = header.Select(Function(h) If(h.Contains(":"), h.Split(":"c)(1), "s")).ToArray()
+            Else
+                Dim cells = line.Split(ControlChars.Tab)
+                Dim row As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+                For c = 0 To Math.Min(cells.Length, types.Length) - 1
+                    row(t.Columns(c)) = FromCell(cells(c), types(c))
+                Next
+                t.Rows.Add(row)
+            End If
+        Next
+        Return result
+    End Function
+
+    Private Sub Save()
+        Dim sb As New StringBuilder()
+        For Each kv In tables
+            sb.Append("[").Append(kv.Key).Append("]").Append(ControlChars.Lf)
+            Dim t = kv.Value
+            Dim types = t.Columns.Select(Function(c) CellType(t.Rows.Select(Function(r) Cell(r, c)).FirstOrDefault(Function(v) Not TypeOf v Is DBNull))).ToArray()
+            sb.Append(String.Join(ControlChars.Tab, t.Columns.Select(Function(c, i) c & ":" & types(i)))).Append(ControlChars.Lf)
+            For Each r In t.Rows
+                sb.Append(String.Join(ControlChars.Tab, t.Columns.Select(Function(c, i) ToCell(Cell(r, c), types(i))))).Append(ControlChars.Lf)
+            Next
+        Next
+        Dim temp = DataFile & ".tmp"
+        File.WriteAllText(temp, sb.ToString(), New UTF8Encoding(False))
+        If File.Exists(DataFile) Then File.Delete(DataFile)
+        File.Move(temp, DataFile)
+    End Sub
+
+    Private Shared Function CellType(v As Object) As String
+        Select Case True
+            Case v Is Nothing : Return "s"
+            Case TypeOf v Is Integer, TypeOf v Is Short, TypeOf v Is Byte : Return "i"
+            Case TypeOf v Is Long : Return "l"
+            Case TypeOf v Is Decimal : Return "n"
+            Case TypeOf v Is Double, TypeOf v Is Single : Return "f"
+            Case TypeOf v Is Boolean : Return "b"
+            Case TypeOf v Is Date : Return "d"
+            Case TypeOf v Is Guid : Return "g"
+            Case TypeOf v Is Byte() : Return "x"
+        End Select
+        Return "s"
+    End Function
+
+    Private Shared Function ToCell(v As Object, type As String) As String
+        If TypeOf v Is DBNull Then Return "\N"
+        If type = "x" AndAlso TypeOf v Is Byte() Then Return Convert.ToBase64String(DirectCast(v, Byte()))
+        If TypeOf v Is Date Then Return DirectCast(v, Date).ToString("yyyy-MM-ddTHH:mm:ss.fff", CultureInfo.InvariantCulture)
+        Return TdsType.ToText(v).Replace("\", "\\").Replace(ControlChars.Tab, "\t").Replace(ControlChars.Lf, "\n").Replace(ControlChars.Cr, "\r")
+    End Function
+
+    Private Shared Function FromCell(cell As String, type As String) As Object
+        If cell = "\N" Then Return DBNull.Value
+        Dim inv = CultureInfo.InvariantCulture
+        Try
+            Select Case type
+                Case "i" : Return Integer.Parse(cell, inv)
+                Case "l" : Return Long.Parse(cell, inv)
+                Case "n" : Return Decimal.Parse(cell, NumberStyles.Float, inv)
+                Case "f" : Return Double.Parse(cell, inv)
+                Case "b" : Return cell = "1" OrElse cell.Equals("true", StringComparison.OrdinalIgnoreCase)
+                Case "d" : Return TdsType.ToDate(cell)
+                Case "g" : Return New Guid(cell)
+                Case "x" : Return Convert.FromBase64String(cell)
+            End Select
+        Catch ex As FormatException
+        End Try
+        Dim sb As New StringBuilder()
+        Dim i = 0
+        While i < cell.Length
+            If cell(i) = "\"c AndAlso i + 1 < cell.Length Then
+                Select Case cell(i + 1)
+                    Case "t"c : sb.Append(ControlChars.Tab)
+                    Case "n"c : sb.Append(ControlChars.Lf)
+                    Case "r"c : sb.Append(ControlChars.Cr)
+                    Case Else : sb.Append(cell(i + 1))
+                End Select
+                i += 2
+            Else
+                sb.Append(cell(i)) : i += 1
+            End If
+        End While
+        Return sb.ToString()
+    End Function
+
+End Class
