@@ -152,9 +152,10 @@ Public Class SqlStore
             ' Every other result set, and every set of the other verbs, is one row of the status answer.
             Dim firstExtra = If(verb = "SELECT" OrElse verb = "SEL", 1, 0)
             For s = firstExtra To info.Sets.Count - 1
+                Dim cols = If(info.Sets(s).Count > 0, info.Sets(s), New List(Of String) From {"RC"})
                 Dim rs As New ResultSet()
-                rs.Columns.AddRange(info.Sets(s))
-                rs.Rows.Add(info.Sets(s).Select(Function(c) Answer(c, key, newKey, current, passed)).ToArray())
+                rs.Columns.AddRange(cols)
+                rs.Rows.Add(cols.Select(Function(c) Answer(c, key, newKey, current, passed)).ToArray())
                 res.Sets.Add(rs)
             Next
             If res.Sets.Count = 0 Then
