@@ -108,7 +108,7 @@ Public Class SqlStore
                     Dim rs As New ResultSet()
                     rs.Columns.AddRange(cols)
                     For Each r In rows
-                        rs.Rows.Add(cols.Select(Function(c) Cell(r, c)).ToArray())
+                        rs.Rows.Add(cols.Select(Function(c) If(r.ContainsKey(c), Cell(r, c), Answer(c, Nothing, Nothing, Nothing, NoArgs))).ToArray())
                     Next
                     res.Sets.Add(rs)
                     current = rows.FirstOrDefault()
@@ -181,6 +181,8 @@ Public Class SqlStore
         If passed.ContainsKey(column) Then Return passed(column)
         Return DBNull.Value
     End Function
+
+    Private Shared ReadOnly NoArgs As New Dictionary(Of String, Object)
 
     Private Shared Function IsMessage(name As String) As Boolean
         Dim n = name.ToUpperInvariant()
