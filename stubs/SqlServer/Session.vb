@@ -228,7 +228,8 @@ Public Class TdsSession
         Else
             t.ReturnStatus(res.Status)
             If c.IsRpc Then
-                For Each a In c.Args.Where(Function(x) x.IsOutput)
+                ' Large-object outputs go last (MS-TDS 2.2.7.19).
+                For Each a In c.Args.Where(Function(x) x.IsOutput).OrderBy(Function(x) If(x.Type.IsPlp, 1, 0))
                     Dim v As Object = Nothing
                     res.Outputs.TryGetValue(a.Name, v)
                     t.ReturnValue(a.Ordinal, "@" & a.Name, 1, a.Type.Nullable(), v)
