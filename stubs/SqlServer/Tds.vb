@@ -484,6 +484,9 @@ Public Class TdsTokens
             Next
             Dim t = TdsType.ForValue(sample, rs.Columns(c))
             Dim col = c
+            If t.Code = TdsType.DECIMALN Then
+                t.Scale = CByte(Math.Min(12, rs.Rows.Select(Function(r) If(TypeOf r(col) Is Decimal, (Decimal.GetBits(CDec(r(col)))(3) >> 16) And &HFF, 0)).Max()))
+            End If
             If t.Code = TdsType.NVARCHAR AndAlso t.Length <> &HFFFF AndAlso rs.Rows.Any(Function(r) r(col) IsNot Nothing AndAlso TdsType.ToText(r(col)).Length > 4000) Then t.Length = &HFFFF
             types.Add(t)
         Next
