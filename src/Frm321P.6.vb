@@ -1,7 +1,7 @@
 #Region " Imports "
 Imports System.Data.SqlClient
 Imports System.IO
-Imports SOLTENOR
+Imports BCCAS
 #End Region
 
 Partial Public Class Frm321P

@@ -1,4 +1,4 @@
-Imports SOLTENOR
+Imports BCCAS
 
 Partial Public Class Frm321P_ADD
     Inherits System.Windows.Forms.Form

@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
 Imports System.IO
-Imports SOLTENOR
+Imports BCCAS
 
 
 Public Class Frm4512U_ESVT_JOURNAL_KVIT_RECEIVE
@@ -641,7 +641,7 @@ Public Class Frm4512U_ESVT_JOURNAL_KVIT_RECEIVE
         Dim DR As DialogResult
 
         'Вопрос
-        DR = SOLTENOR.Message.Question("Вы действительно хотите удалить из базы данных файл с квитанцией из ФНС России?", Text, True)
+        DR = BCCAS.Message.Question("Вы действительно хотите удалить из базы данных файл с квитанцией из ФНС России?", Text, True)
         ' The delete runs first and the status reset second. SetStatusForES refills the grid on
         ' success, and after that the current row no longer points at this receipt. Both calls
         ' read FILE_ID and NPP_ID from the current grid row, so the selection must not move

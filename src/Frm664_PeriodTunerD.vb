@@ -1,4 +1,4 @@
-Imports SOLTENOR.Data
+Imports BCCAS.Data
 
 Public Class Frm664_PeriodTunerD
     Private ReadOnly _grid As GridView
@@ -37,12 +37,12 @@ Public Class Frm664_PeriodTunerD
     End Sub
 
     Private Sub ReadValw()
-        Dim sqlCmd As SqlClient.SqlCommand = SOLTENOR.Current.Sql.NewSqlCommand("dbo.VALW_SELECT", CommandType.StoredProcedure)
-        Dim qi As SOLTENOR.Security.ExecuteQueryInfo = SOLTENOR.Security.Sql.ExecuteQuery(sqlCmd)
-        If qi.Status = SOLTENOR.Security.ExecuteCommandStatus.SUCCESS Then
+        Dim sqlCmd As SqlClient.SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.VALW_SELECT", CommandType.StoredProcedure)
+        Dim qi As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(sqlCmd)
+        If qi.Status = BCCAS.Security.ExecuteCommandStatus.SUCCESS Then
             ' With an empty reference list the combos stay unbound and the form still opens.
             If qi.DT.Rows.Count = 0 Then
-                SOLTENOR.Message.Error("Заполните справочник кодов валют.", "")
+                BCCAS.Message.Error("Заполните справочник кодов валют.", "")
                 Exit Sub
             Else
                 cmbVALK.DataSource = qi.DT
@@ -51,22 +51,22 @@ Public Class Frm664_PeriodTunerD
                 cmbNameVALK.DataSource = qi.DT.Copy()
             End If
         Else
-            SOLTENOR.Message.Error("Ошибка чтения справочника кодов валют.", qi.Error, Me.Text)
+            BCCAS.Message.Error("Ошибка чтения справочника кодов валют.", qi.Error, Me.Text)
         End If
     End Sub
 
     Private Function Check() As Boolean
         ' Code 643 is rejected; the message says section 1 needs no data for it.
         If cmbVALK.Text = "643" Then
-            SOLTENOR.Message.Information("Для расчёта 1 раздела не требуется вносить информацию для кода валюты 643.", Me.Text)
+            BCCAS.Message.Information("Для расчёта 1 раздела не требуется вносить информацию для кода валюты 643.", Me.Text)
             cmbVALK.Focus()
             Return False
         ElseIf tbREST_BEG.Text.Length = 0 Then
-            SOLTENOR.Message.Information("Заполните остатки на начало отчётного периода.", Me.Text)
+            BCCAS.Message.Information("Заполните остатки на начало отчётного периода.", Me.Text)
             tbREST_BEG.Focus()
             Return False
         ElseIf _userOperation = Action.Insert AndAlso _grid.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(r) r.Cells("KVAL").Value.ToString() = cmbVALK.Text) IsNot Nothing Then
-            SOLTENOR.Message.Information("Для кода валюты " & cmbVALK.Text & " информация уже заполнена.", Me.Text)
+            BCCAS.Message.Information("Для кода валюты " & cmbVALK.Text & " информация уже заполнена.", Me.Text)
             cmbVALK.Focus()
             Return False
         Else
@@ -99,7 +99,7 @@ Public Class Frm664_PeriodTunerD
     Private Sub cmbVALK_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbVALK.Validated
         ' Shows the error and returns focus but does not cancel validation.
         If cmbVALK.Text.Trim.Length > 0 And cmbVALK.FindStringExact(cmbVALK.Text) = -1 Then
-            SOLTENOR.Message.Error("Код валюты " & cmbVALK.Text & " отсутствует в справочнике.", "")
+            BCCAS.Message.Error("Код валюты " & cmbVALK.Text & " отсутствует в справочнике.", "")
             cmbVALK.Focus()
         End If
     End Sub

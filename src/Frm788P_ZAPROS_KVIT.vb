@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.IO.Directory
 Imports System.Drawing.Color
 Imports System.Data.SqlClient
-Imports SOLTENOR
+Imports BCCAS
 
 Partial Public Class Frm788P_ZAPROS_KVIT
 
@@ -537,7 +537,7 @@ Partial Public Class Frm788P_ZAPROS_KVIT
         End If
 
         ' Audit users never get the save button enabled from a fill, whatever the row count.
-        If SOLTENOR.Current.User.IsAUDIT Then
+        If BCCAS.Current.User.IsAUDIT Then
             btnSaveKvitok.Enabled = False
         End If
 
@@ -893,7 +893,7 @@ Partial Public Class Frm788P_ZAPROS_KVIT
                     .Connection = gConString
 
                     .Parameters.Add(New SqlParameter("@RC", SqlDbType.Int, 4, ParameterDirection.Output, False, 10, 0, "", DataRowVersion.Current, Nothing))
-                    .Parameters.Add(New SqlParameter("@BANK_ID", SOLTENOR.Current.Bank.ID))
+                    .Parameters.Add(New SqlParameter("@BANK_ID", BCCAS.Current.Bank.ID))
                     .Parameters.Add(New SqlParameter("@ND", sND))
                     ' A Date left as Nothing equals Date.MinValue, so whichever of @D_ES /
                     ' @D_REPLY is unused is sent as DBNull.
@@ -904,7 +904,7 @@ Partial Public Class Frm788P_ZAPROS_KVIT
                     .Parameters.Add(New SqlParameter("@STATUS_CHECK", CInt(sSTATUS_CHECK)))
                     .Parameters.Add(New SqlParameter("@REPLY_FILENAME", System.IO.Path.GetFileName(sPathToKVITOK.Trim)))
                     .Parameters.Add(New SqlParameter("@REPLY", xmlstring))
-                    .Parameters.Add(New SqlParameter("@UID", SOLTENOR.Current.User.UID))
+                    .Parameters.Add(New SqlParameter("@UID", BCCAS.Current.User.UID))
 
                     .ExecuteNonQuery()
 

@@ -1,5 +1,5 @@
-Imports SOLTENOR.Data
-Imports SOLTENOR.Data.Configuration
+Imports BCCAS.Data
+Imports BCCAS.Data.Configuration
 
 Public Class FrmContrSrokDogovor
 

@@ -1,6 +1,6 @@
 Imports System.Text
-Imports SOLTENOR
-Imports SOLTENOR.Data
+Imports BCCAS
+Imports BCCAS.Data
 
 Partial Public Class FrmDOGOVOR_Contract
     Inherits System.Windows.Forms.Form
@@ -439,10 +439,10 @@ Partial Public Class FrmDOGOVOR_Contract
         ' order as the combo items.
         Dim VID_KONTR As String = DS_VID_KONTR.Tables(0).Rows(cmbKodContract.SelectedIndex)("KOD").ToString
         Dim N_KONTR As String = tbN_KONTR.Text.Trim
-        Dim D_KONTR As Date = SOLTENOR.Convert.Date.FromString(tbD_KONTR.Text, "dd.MM.yyyy")
+        Dim D_KONTR As Date = BCCAS.Convert.Date.FromString(tbD_KONTR.Text, "dd.MM.yyyy")
         Dim N_DOPSOGL As String = tbN_DOPSOGL.Text.Trim
         ' A blank amendment date is passed as Nothing rather than being parsed.
-        Dim D_DOPSOGL As Date? = If(String.IsNullOrWhiteSpace(tbD_DOPSOGL.Text), CType(Nothing, Date?), SOLTENOR.Convert.Date.FromString(tbD_DOPSOGL.Text, "dd.MM.yyyy"))
+        Dim D_DOPSOGL As Date? = If(String.IsNullOrWhiteSpace(tbD_DOPSOGL.Text), CType(Nothing, Date?), BCCAS.Convert.Date.FromString(tbD_DOPSOGL.Text, "dd.MM.yyyy"))
         ' The button caption doubles as state. "Авторизовать" asks to authorise (True), and any
         ' other caption revokes. The caption changes only after the call succeeds.
         If form.AuthoriseNPP(RESIDENT_ID, DOG_ID, DOG_NPP, VID_KONTR, N_KONTR, D_KONTR, N_DOPSOGL, D_DOPSOGL, BtnAutor.Text = "Авторизовать") Then
@@ -511,7 +511,7 @@ Partial Public Class FrmDOGOVOR_Contract
             EnabledButtonPartners()
 
         Catch ex As Exception
-            SOLTENOR.Message.Error("Ошибка при выполнении процедуры DOGOVOR_IN_PART_SELECT.", ex, Me.Text)
+            BCCAS.Message.Error("Ошибка при выполнении процедуры DOGOVOR_IN_PART_SELECT.", ex, Me.Text)
         Finally
             gConString.Close()
         End Try
@@ -539,7 +539,7 @@ Partial Public Class FrmDOGOVOR_Contract
     Private Sub btnDelPartner_Click(sender As Object, e As EventArgs) Handles btnDelPartner.Click
 
         If Not (gridPartners.RowCount = 0) Then
-            If Not (SOLTENOR.Message.Question("Вы уверены, что хотите удалить Иностранного контрагента из списка?", Me.Text, True) = DialogResult.Yes) Then
+            If Not (BCCAS.Message.Question("Вы уверены, что хотите удалить Иностранного контрагента из списка?", Me.Text, True) = DialogResult.Yes) Then
                 Exit Sub
             End If
 
@@ -566,7 +566,7 @@ Partial Public Class FrmDOGOVOR_Contract
 
     Private Sub DOGOVOR_IN_PART_INSERT(PARTNER_ID As Integer, NPP As Integer)
 
-        Dim SQLCommand = SOLTENOR.Current.Sql.NewSqlCommand("dbo.DOGOVOR_IN_PART_INSERT", CommandType.StoredProcedure)
+        Dim SQLCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.DOGOVOR_IN_PART_INSERT", CommandType.StoredProcedure)
         SQLCommand.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
         SQLCommand.Parameters.AddWithValue("@RESIDENT_ID", _resident_id)
         SQLCommand.Parameters.AddWithValue("@DOG_ID", _dog_id)
@@ -574,54 +574,54 @@ Partial Public Class FrmDOGOVOR_Contract
         SQLCommand.Parameters.AddWithValue("@PARTNER_ID", PARTNER_ID)
         SQLCommand.Parameters.AddWithValue("@NPP", NPP)
 
-        Dim execInfo = SOLTENOR.Security.Sql.ExecuteCommand(SQLCommand)
+        Dim execInfo = BCCAS.Security.Sql.ExecuteCommand(SQLCommand)
         ' Status set means the command itself failed. In that case the return code is not
         ' examined.
         If execInfo.Status Then
-            SOLTENOR.Message.Error("Ошибка при добавлении дополнительного иностранного контрагента к Контракту / Доп. соглашению к Контракту.", execInfo.Error, Me.Text) : Return
+            BCCAS.Message.Error("Ошибка при добавлении дополнительного иностранного контрагента к Контракту / Доп. соглашению к Контракту.", execInfo.Error, Me.Text) : Return
         End If
 
         ' Return codes: 0 success, 10 failure, 20 duplicate partner (warning only), 100 the
         ' contract's service data could not be updated.
         Select Case execInfo.ReturnValue
             Case 0
-            Case 10 : SOLTENOR.Message.Error("Ошибка при добавлении дополнительного иностранного контрагента к Контракту / Доп. соглашению к Контракту.", Me.Text) : Return
-            Case 20 : SOLTENOR.Message.Warning("Ошибка при добавлении дополнительного иностранного контрагента к Контракту / Доп. соглашению к Контракту. Дублирование информации.", Me.Text) : Return
-            Case 100 : SOLTENOR.Message.Error("Ошибка при добавлении дополнительного иностранного контрагента к Контракту / Доп. соглашению к Контракту. Не удалось обновить служебные сведения Контракта.", Me.Text) : Return
+            Case 10 : BCCAS.Message.Error("Ошибка при добавлении дополнительного иностранного контрагента к Контракту / Доп. соглашению к Контракту.", Me.Text) : Return
+            Case 20 : BCCAS.Message.Warning("Ошибка при добавлении дополнительного иностранного контрагента к Контракту / Доп. соглашению к Контракту. Дублирование информации.", Me.Text) : Return
+            Case 100 : BCCAS.Message.Error("Ошибка при добавлении дополнительного иностранного контрагента к Контракту / Доп. соглашению к Контракту. Не удалось обновить служебные сведения Контракта.", Me.Text) : Return
             Case Else
-                SOLTENOR.Message.Error("Ошибка при добавлении дополнительного иностранного контрагента к Контракту / Доп. соглашению к Контракту. Необработанный код возврата: " & execInfo.ReturnValue, Me.Text)
+                BCCAS.Message.Error("Ошибка при добавлении дополнительного иностранного контрагента к Контракту / Доп. соглашению к Контракту. Необработанный код возврата: " & execInfo.ReturnValue, Me.Text)
         End Select
 
     End Sub
 
     Private Sub DOGOVOR_IN_PART_DELETE(DOG_IN_PART_ID As Integer)
 
-        Dim SQLCommand = SOLTENOR.Current.Sql.NewSqlCommand("dbo.DOGOVOR_IN_PART_DELETE", CommandType.StoredProcedure)
+        Dim SQLCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.DOGOVOR_IN_PART_DELETE", CommandType.StoredProcedure)
         SQLCommand.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
         SQLCommand.Parameters.AddWithValue("@RESIDENT_ID", _resident_id)
         SQLCommand.Parameters.AddWithValue("@DOG_ID", _dog_id)
         SQLCommand.Parameters.AddWithValue("@DOG_NPP", _dog_npp)
         SQLCommand.Parameters.AddWithValue("@DOG_IN_PART_ID", DOG_IN_PART_ID)
 
-        Dim execInfo = SOLTENOR.Security.Sql.ExecuteCommand(SQLCommand)
+        Dim execInfo = BCCAS.Security.Sql.ExecuteCommand(SQLCommand)
         If execInfo.Status Then
-            SOLTENOR.Message.Error("Ошибка при удалении дополнительного иностранного контрагента к Контракту / Доп. соглашению к Контракту.", execInfo.Error, Me.Text) : Return
+            BCCAS.Message.Error("Ошибка при удалении дополнительного иностранного контрагента к Контракту / Доп. соглашению к Контракту.", execInfo.Error, Me.Text) : Return
         End If
 
         Select Case execInfo.ReturnValue
             Case 0
             ' 20 is accepted silently here, so a record already gone does not stop the save.
             Case 20
-            Case 100 : SOLTENOR.Message.Error("Ошибка при удалении дополнительного иностранного контрагента к Контракту / Доп. соглашению к Контракту. Не удалось обновить служебные сведения Контракта.", Me.Text) : Return
+            Case 100 : BCCAS.Message.Error("Ошибка при удалении дополнительного иностранного контрагента к Контракту / Доп. соглашению к Контракту. Не удалось обновить служебные сведения Контракта.", Me.Text) : Return
             Case Else
-                SOLTENOR.Message.Error("Ошибка при удалении дополнительного иностранного контрагента к Контракту / Доп. соглашению к Контракту. Необработанный код возврата: " & execInfo.ReturnValue, Me.Text)
+                BCCAS.Message.Error("Ошибка при удалении дополнительного иностранного контрагента к Контракту / Доп. соглашению к Контракту. Необработанный код возврата: " & execInfo.ReturnValue, Me.Text)
         End Select
 
     End Sub
 
     Private Sub DOGOVOR_IN_PART_UPDATE(DOG_IN_PART_ID As Integer, NPP As Integer)
 
-        Dim SQLCommand = SOLTENOR.Current.Sql.NewSqlCommand("dbo.DOGOVOR_IN_PART_UPDATE", CommandType.StoredProcedure)
+        Dim SQLCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.DOGOVOR_IN_PART_UPDATE", CommandType.StoredProcedure)
         SQLCommand.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
         SQLCommand.Parameters.AddWithValue("@RESIDENT_ID", _resident_id)
         SQLCommand.Parameters.AddWithValue("@DOG_ID", _dog_id)
@@ -629,18 +629,18 @@ Partial Public Class FrmDOGOVOR_Contract
         SQLCommand.Parameters.AddWithValue("@DOG_IN_PART_ID", DOG_IN_PART_ID)
         SQLCommand.Parameters.AddWithValue("@NPP", NPP)
 
-        Dim execInfo = SOLTENOR.Security.Sql.ExecuteCommand(SQLCommand)
+        Dim execInfo = BCCAS.Security.Sql.ExecuteCommand(SQLCommand)
         If execInfo.Status Then
-            SOLTENOR.Message.Error("Ошибка при изменении № п\п дополнительного иностранного контрагента к Контракту / Доп. соглашению к Контракту.", execInfo.Error, Me.Text) : Return
+            BCCAS.Message.Error("Ошибка при изменении № п\п дополнительного иностранного контрагента к Контракту / Доп. соглашению к Контракту.", execInfo.Error, Me.Text) : Return
         End If
 
         Select Case execInfo.ReturnValue
             Case 0
             ' 20 means the record to renumber was not found.
-            Case 20 : SOLTENOR.Message.Warning("Ошибка при изменении № п\п дополнительного иностранного контрагента к Контракту / Доп. соглашению к Контракту. Запись не найдена.", Me.Text) : Return
-            Case 100 : SOLTENOR.Message.Error("Ошибка при изменении № п\п дополнительного иностранного контрагента к Контракту / Доп. соглашению к Контракту. Не удалось обновить служебные сведения Контракта.", Me.Text) : Return
+            Case 20 : BCCAS.Message.Warning("Ошибка при изменении № п\п дополнительного иностранного контрагента к Контракту / Доп. соглашению к Контракту. Запись не найдена.", Me.Text) : Return
+            Case 100 : BCCAS.Message.Error("Ошибка при изменении № п\п дополнительного иностранного контрагента к Контракту / Доп. соглашению к Контракту. Не удалось обновить служебные сведения Контракта.", Me.Text) : Return
             Case Else
-                SOLTENOR.Message.Error("Ошибка при изменении № п\п дополнительного иностранного контрагента к Контракту / Доп. соглашению к Контракту. Необработанный код возврата: " & execInfo.ReturnValue, Me.Text)
+                BCCAS.Message.Error("Ошибка при изменении № п\п дополнительного иностранного контрагента к Контракту / Доп. соглашению к Контракту. Необработанный код возврата: " & execInfo.ReturnValue, Me.Text)
         End Select
 
     End Sub

@@ -1,4 +1,4 @@
-Imports SOLTENOR
+Imports BCCAS
 
 Partial Public Class FrmGlobalSearch
     Inherits System.Windows.Forms.Form

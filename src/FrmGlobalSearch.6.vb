@@ -1,5 +1,5 @@
-Imports SOLTENOR
-Imports SOLTENOR.Security
+Imports BCCAS
+Imports BCCAS.Security
 Imports System.ComponentModel
 
 Partial Public Class FrmGlobalSearch

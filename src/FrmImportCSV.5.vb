@@ -1,4 +1,4 @@
-Imports SOLTENOR
+Imports BCCAS
 
 Partial Public Class FrmImportCSV
     Inherits System.Windows.Forms.Form

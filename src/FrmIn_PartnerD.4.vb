@@ -1,4 +1,4 @@
-Imports SOLTENOR.Security
+Imports BCCAS.Security
 Imports System.Data.SqlClient
 
 Partial Public Class FrmIn_PartnerD
@@ -385,8 +385,8 @@ Partial Public Class FrmIn_PartnerD
     ''' </summary>
     Private Function CheckDouble() As String
 
-        Dim mySelectQuery As SqlCommand = SOLTENOR.Current.Sql.NewSqlCommand("dbo.IN_PART_SELECT", CommandType.StoredProcedure)
-        mySelectQuery.Parameters.AddWithValue("@BANK_ID", SOLTENOR.Current.Bank.ID)
+        Dim mySelectQuery As SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.IN_PART_SELECT", CommandType.StoredProcedure)
+        mySelectQuery.Parameters.AddWithValue("@BANK_ID", BCCAS.Current.Bank.ID)
         mySelectQuery.Parameters.AddWithValue("@RESIDENT_ID", _resident_id)
 
         Dim retInfo As ExecuteQueryInfo = Sql.ExecuteQuery(mySelectQuery)

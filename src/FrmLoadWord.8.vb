@@ -4,11 +4,11 @@ Option Explicit On
 Imports System.Runtime.InteropServices
 Imports Microsoft.VisualBasic.FileIO
 Imports System.Xml
-Imports SOLTENOR.Common
-Imports SOLTENOR.IMPORT_EXPORT_DATA
-Imports SOLTENOR.SELECT_SPRAV
+Imports BCCAS.Common
+Imports BCCAS.IMPORT_EXPORT_DATA
+Imports BCCAS.SELECT_SPRAV
 Imports System.Data.SqlClient
-Imports SOLTENOR.FaceFunctionVypData
+Imports BCCAS.FaceFunctionVypData
 Imports System.data
 Imports System.Security.Cryptography
 Imports ClosedXML.Excel

@@ -1,6 +1,6 @@
-Imports SOLTENOR
-Imports SOLTENOR.Data
-Imports SOLTENOR.Security
+Imports BCCAS
+Imports BCCAS.Data
+Imports BCCAS.Security
 
 Partial Public Class FrmMDI_DOGOVOR
     Inherits System.Windows.Forms.Form

@@ -4,9 +4,9 @@ Imports CrystalDecisions.ReportSource
 Imports CrystalDecisions.Shared
 Imports System.Web.HttpUtility
 Imports ClosedXML.Excel
-Imports SOLTENOR.Modules
+Imports BCCAS.Modules
 Imports System.ComponentModel
-Imports SOLTENOR.Data
+Imports BCCAS.Data
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class FrmMDI_PD
@@ -16,69 +16,69 @@ Partial Public Class FrmMDI_PD
     'Является обязательной для конструктора форм Windows Forms
     Private components As System.ComponentModel.IContainer
 
-    Friend WithEvents D_CLOSE As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents O_CLOSE As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents VID_KONTR As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents N_KONTR As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents D_KONTR As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents N_DOPSOGL As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents D_DOPSOGL As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents D_END As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents D_PRED As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents D_PRED_BANK As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents D_ACCEPT As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents SPR_ID As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents NPP As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents N_GTD As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents D_DOC As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents KODD As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents DIRECTION As SOLTENOR.Data.GridViewTextBoxColumn
+    Friend WithEvents D_CLOSE As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents O_CLOSE As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents VID_KONTR As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents N_KONTR As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents D_KONTR As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents N_DOPSOGL As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents D_DOPSOGL As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents D_END As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents D_PRED As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents D_PRED_BANK As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents D_ACCEPT As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents SPR_ID As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents NPP As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents N_GTD As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents D_DOC As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents KODD As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents DIRECTION As BCCAS.Data.GridViewTextBoxColumn
     ''' <summary>
     ''' The brackets are needed because Type is a reserved word in Visual Basic. The field is still
     ''' named TYPE, and code must refer to it as [TYPE].
     ''' </summary>
-    Friend WithEvents [TYPE] As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents VALP As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents SUMP As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents SUMP_OZHID As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents VALK As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents SUMK As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents SUMK_OZHID As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents PRIZ_POST As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents D_OZHID As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents KODS As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents KOR As SOLTENOR.Data.GridViewImageColumn
-    Friend WithEvents D_SPR_PREV As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents N_KOR As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents D_IZM_FOR_KOR As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents PRIM_VBK As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents PR_N_RAZDEL_VBK As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents PR_NOT_CALC As SOLTENOR.Data.GridViewImageColumn
-    Friend WithEvents PR_NOT_SALDO As SOLTENOR.Data.GridViewImageColumn
-    Friend WithEvents PRIM_VBK_GR12 As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents LAST_D_LOAD_GTD As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents KOR_GTD As SOLTENOR.Data.GridViewImageColumn
-    Friend WithEvents N_KOR_GTD As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents PRIM As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents KONTR_SROK As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents PR_911 As SOLTENOR.Data.GridViewImageColumn
-    Friend WithEvents PR_134 As SOLTENOR.Data.GridViewImageColumn
-    Friend WithEvents PR_PDT As SOLTENOR.Data.GridViewImageColumn
-    Friend WithEvents PR_PERERAB As SOLTENOR.Data.GridViewImageColumn
-    Friend WithEvents D_VVOZ_TOV As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents D_PRED_TAX As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents D_TAX As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents D_PRED_STAT As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents DKOR As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents D_LOAD As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents D_AUTHORISE As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents U_ISB_ID As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents SPR_GUID As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents D_UNLOAD_SELNEZO As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents SPR_ID_SELNEZO As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents NPP_SELNEZO As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents UNI_ID As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents THIRD_PARTY_ID As SOLTENOR.Data.GridViewTextBoxColumn
+    Friend WithEvents [TYPE] As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents VALP As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents SUMP As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents SUMP_OZHID As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents VALK As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents SUMK As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents SUMK_OZHID As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents PRIZ_POST As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents D_OZHID As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents KODS As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents KOR As BCCAS.Data.GridViewImageColumn
+    Friend WithEvents D_SPR_PREV As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents N_KOR As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents D_IZM_FOR_KOR As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents PRIM_VBK As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents PR_N_RAZDEL_VBK As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents PR_NOT_CALC As BCCAS.Data.GridViewImageColumn
+    Friend WithEvents PR_NOT_SALDO As BCCAS.Data.GridViewImageColumn
+    Friend WithEvents PRIM_VBK_GR12 As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents LAST_D_LOAD_GTD As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents KOR_GTD As BCCAS.Data.GridViewImageColumn
+    Friend WithEvents N_KOR_GTD As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents PRIM As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents KONTR_SROK As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents PR_911 As BCCAS.Data.GridViewImageColumn
+    Friend WithEvents PR_134 As BCCAS.Data.GridViewImageColumn
+    Friend WithEvents PR_PDT As BCCAS.Data.GridViewImageColumn
+    Friend WithEvents PR_PERERAB As BCCAS.Data.GridViewImageColumn
+    Friend WithEvents D_VVOZ_TOV As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents D_PRED_TAX As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents D_TAX As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents D_PRED_STAT As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents DKOR As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents D_LOAD As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents D_AUTHORISE As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents U_ISB_ID As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents SPR_GUID As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents D_UNLOAD_SELNEZO As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents SPR_ID_SELNEZO As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents NPP_SELNEZO As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents UNI_ID As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents THIRD_PARTY_ID As BCCAS.Data.GridViewTextBoxColumn
 
     ''' <summary>
     ''' This table belongs to each window and starts with no columns and no rows. Nothing in this

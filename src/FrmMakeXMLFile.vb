@@ -1,8 +1,8 @@
 Option Strict Off
 
-Imports SOLTENOR.DAL.BaseRepository
+Imports BCCAS.DAL.BaseRepository
 Imports ELSANOR.Common
-Imports SOLTENOR.Constant
+Imports BCCAS.Constant
 
 
 Public Class FrmMakeXMLFile

@@ -37,7 +37,7 @@ Partial Public Class FrmOTCHET_PS_EXCEL
 
         sSqlz = _
             "EXECUTE PS_RPT_PS_WORK " _
-                & "@UID                = " & SOLTENOR.Current.User.UID.ToString() & ", " _
+                & "@UID                = " & BCCAS.Current.User.UID.ToString() & ", " _
                 & "@BANK_ID            = " & IIf(ChkAllBanks.Checked = True, "NULL", gBANK_ID.ToString()).ToString & ", " _
                 & " @NSET               = '" & Common.gUserNSet & "', " _
                 & " @RESIDENT_ID        = " & sKodResidents & ", " _

@@ -1,8 +1,8 @@
 Imports VB = Microsoft.VisualBasic
 Imports System.io
 Imports System
-Imports SOLTENOR.Data
-Imports SOLTENOR
+Imports BCCAS.Data
+Imports BCCAS
 
 
 Partial Public Class FrmOTCHET_PS_EXCEL
@@ -49,7 +49,7 @@ Partial Public Class FrmOTCHET_PS_EXCEL
         ' Only @P_NSET, @P_VID_KONTR and @P_KVALK are bound as parameters. Every other value is
         ' written into the command text. An empty date box becomes the literal NULL, so that bound
         ' of the range is not applied.
-        sSQL = "EXECUTE PS_RPT_PS_TO_CLOSE @UID                = " & SOLTENOR.Current.User.UID.ToString & _
+        sSQL = "EXECUTE PS_RPT_PS_TO_CLOSE @UID                = " & BCCAS.Current.User.UID.ToString & _
                                          ", @BANK_ID            = " & IIf(ChkAllBanks.Checked = True, "NULL", gBANK_ID.ToString()).ToString & _
                                          ",  @NSET               = @P_NSET" & _
                                          ",  @RESIDENT_ID        = " & KOD_RESIDENT & _

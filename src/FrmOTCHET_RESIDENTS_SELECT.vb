@@ -1,4 +1,4 @@
-Imports SOLTENOR
+Imports BCCAS
 Public Class FrmOTCHET_RESIDENTS_SELECT
     Dim DS_Residents As New DataSet
 	Dim DS_Groups As New DataSet

@@ -1,4 +1,4 @@
-Imports SOLTENOR.Data
+Imports BCCAS.Data
 Imports ELSANOR.VK
 
 

@@ -33,7 +33,7 @@ Partial Public Class FrmOplata_VBKD
 
         If Check() Then
             Try
-                Dim sq As New SqlDataAdapter("EXECUTE OPLATA_VBK_INSERT @BANK_ID	    = " & SOLTENOR.Current.Bank.ID.ToString & ", " & _
+                Dim sq As New SqlDataAdapter("EXECUTE OPLATA_VBK_INSERT @BANK_ID	    = " & BCCAS.Current.Bank.ID.ToString & ", " & _
                                              " @RESIDENT_ID  = " & RESIDENT_ID.ToString & ", " & _
                                              " @PS_ID        = " & PS_ID.ToString & ", " & _
                                              " @NPP_VBK      = NULL, " & _
@@ -56,7 +56,7 @@ Partial Public Class FrmOplata_VBKD
                                              " @REGNB        = " & pRegn + ", " & _
                                              " @REGNB_KOR    = " & "'" & Common.gBankRegNumber & "'" + ", " & _
                                              " @PRIZ_FIX     = " & IIf(chkPRIZ_FIX.Checked = True, "'*'", "NULL") & ", " & _
-                                             " @UID		    = " & SOLTENOR.Current.User.UID.ToString & "," & _
+                                             " @UID		    = " & BCCAS.Current.User.UID.ToString & "," & _
                                              " @N_KOR        = " & IIf(tbN_KOR.Text.Trim.Length = 0, "NULL", tbN_KOR.Text.Trim) & ", " & _
                                              " @D_AVANS      = " & IIf(tbD_AVANS.Text.Trim.Length = 0, "NULL", Common.FormatDateForSQL(tbD_AVANS.Text.Trim)) & ", " & _
                                              " @KOD_VAL      = " & IIf(cmbKOD_VAL.Text.Trim.Length = 0, "NULL", "'" & cmbKOD_VAL.Text.Trim & "'") & ", " & _
@@ -86,9 +86,9 @@ Partial Public Class FrmOplata_VBKD
             End Try
 
             If lRc <> 0 Then
-                SOLTENOR.Message.Error("Ошибка при добавлении информации платежа." & vbNewLine & ds.Tables(0).Rows(0)("ERR_MSG").ToString, Me.Text)
+                BCCAS.Message.Error("Ошибка при добавлении информации платежа." & vbNewLine & ds.Tables(0).Rows(0)("ERR_MSG").ToString, Me.Text)
             Else
-                SOLTENOR.Message.Information("Платеж добавлен.", Me.Text)
+                BCCAS.Message.Information("Платеж добавлен.", Me.Text)
                 Me.Close()
             End If
         End If

@@ -142,7 +142,7 @@ Partial Public Class FrmOplata_VBKD
                 'Проверка на одинаковые значения суммы платежа и суммы в валюте цены контракта
                 If CDbl(tbSUMP.Text.Trim) < 1 Then
                     ' Any answer other than Yes stops here, including closing the box.
-                    If SOLTENOR.Message.Question("Одинаковые значения суммы платежа в валюте цены контракта и в валюте платежа при разных валютах.", _
+                    If BCCAS.Message.Question("Одинаковые значения суммы платежа в валюте цены контракта и в валюте платежа при разных валютах.", _
                         "Продолжить выполнение операции?", Message, True) <> Windows.Forms.DialogResult.Yes Then
                         tabs.SelectedTab = tabMain
                         tbSUMP.Focus()
@@ -222,7 +222,7 @@ Partial Public Class FrmOplata_VBKD
         If (cmbTYPE.SelectedIndex = -1) And ((cmbKODOP.Text.Trim = "35010") Or (cmbKODOP.Text.Trim = "35020")) Then
             ' Only an explicit No stops here; any other answer continues. A missing detail for
             ' 35010 or 35020 therefore never blocks saving on its own.
-            If SOLTENOR.Message.Question("Отсутствует детализация для кода вида валютной операции " & cmbKODOP.Text.Trim & ".", _
+            If BCCAS.Message.Question("Отсутствует детализация для кода вида валютной операции " & cmbKODOP.Text.Trim & ".", _
                         "Продолжить выполнение операции?", Message, True) = Windows.Forms.DialogResult.No Then
                 cmbTYPE.Enabled = True
                 tabs.SelectedTab = tabMain
@@ -234,7 +234,7 @@ Partial Public Class FrmOplata_VBKD
         ' The detail for 99010 is asked for only when character 20 of the passport number is 5 or
         ' 6, the values the code-list warning above words as credit agreements.
         If (cmbTYPE_99010.SelectedIndex = -1) And (cmbKODOP.Text.Trim = "99010") And ((Mid(tbN_PS.Text, 20, 1) = "5") Or (Mid(tbN_PS.Text, 20, 1) = "6")) Then
-            If SOLTENOR.Message.Question("Отсутствует детализация для кода вида валютной операции " & cmbKODOP.Text.Trim & ".", _
+            If BCCAS.Message.Question("Отсутствует детализация для кода вида валютной операции " & cmbKODOP.Text.Trim & ".", _
                         "Продолжить выполнение операции?", Message, True) = Windows.Forms.DialogResult.No Then
                 cmbTYPE_99010.Enabled = True
                 tabs.SelectedTab = tabMain
@@ -258,7 +258,7 @@ Partial Public Class FrmOplata_VBKD
                             tabs.SelectedTab = tabDop
                             tbD_OZHID.Focus()
                             Exit Function
-                        ElseIf SOLTENOR.Message.Question("Отсутствует ожидаемый срок.", "Продолжить?", Message, True) = Windows.Forms.DialogResult.No Then
+                        ElseIf BCCAS.Message.Question("Отсутствует ожидаемый срок.", "Продолжить?", Message, True) = Windows.Forms.DialogResult.No Then
                             tabs.SelectedTab = tabDop
                             tbD_OZHID.Focus()
                             Exit Function
@@ -418,7 +418,7 @@ Partial Public Class FrmOplata_VBKD
             Exit Function
         ElseIf Not chkPRIZ_FIX.Checked AndAlso _
             IsPS_F1_VBK_R7_2_1_PRIZ(RESIDENT_ID, PS_ID, tbN_PS.Text.Trim) AndAlso _
-            SOLTENOR.Message.Question("Внимание! Платёж идентифицирован на учтенный контракт, указанный в пункте 8.5 Инструкции Банка России № 181-И." & vbNewLine & _
+            BCCAS.Message.Question("Внимание! Платёж идентифицирован на учтенный контракт, указанный в пункте 8.5 Инструкции Банка России № 181-И." & vbNewLine & _
                              "Возможно, Вы забыли установить признак периодического фиксированного платежа.", "Продолжить?", Text, True) = Windows.Forms.DialogResult.No Then
             tabs.SelectedTab = tabMain
             chkPRIZ_FIX.Focus()
@@ -437,13 +437,13 @@ Partial Public Class FrmOplata_VBKD
         If tbN_KOR.Text.Trim.Length > 0 Then
             Try
                 If CInt(tbN_KOR.Text.Trim) <= 0 Then
-                    SOLTENOR.Message.Information("Некорректное значение порядкового номера корректировки.", "", Text)
+                    BCCAS.Message.Information("Некорректное значение порядкового номера корректировки.", "", Text)
                     tabs.SelectedTab = tabMain
                     tbN_KOR.Focus()
                     Exit Function
                 End If
             Catch exp As Exception
-                SOLTENOR.Message.Information("Некорректное значение порядкового номера корректировки.", "", Text)
+                BCCAS.Message.Information("Некорректное значение порядкового номера корректировки.", "", Text)
                 tabs.SelectedTab = tabMain
                 tbN_KOR.Focus()
                 Exit Function
@@ -459,7 +459,7 @@ Partial Public Class FrmOplata_VBKD
             chkKOR.Checked = True AndAlso _
             FormatDateForEqual(tbD_REFER.Text.Trim) >= FormatDateForEqual("28.12.2015") AndAlso _
             tbN_KOR.Text.Trim.Length = 0 Then
-            SOLTENOR.Message.Information("Для платежа с признаком корректировки и датой, больше/равной даты вступления в силу указания Банка России № 3865-У, следует указать порядковый номер корректировки.", "", Text)
+            BCCAS.Message.Information("Для платежа с признаком корректировки и датой, больше/равной даты вступления в силу указания Банка России № 3865-У, следует указать порядковый номер корректировки.", "", Text)
             tabs.SelectedTab = tabMain
             tbN_KOR.Focus()
             Exit Function
@@ -467,12 +467,12 @@ Partial Public Class FrmOplata_VBKD
             chkKOR.Checked = True AndAlso _
             tbD_AVANS.Text.Trim.Length > 0 AndAlso _
             tbN_KOR.Text.Trim.Length = 0 Then
-            SOLTENOR.Message.Information("Для платежа с признаком корректировки и заполненным полем Срок возврата аванса, следует указать порядковый номер корректировки.", "", Text)
+            BCCAS.Message.Information("Для платежа с признаком корректировки и заполненным полем Срок возврата аванса, следует указать порядковый номер корректировки.", "", Text)
             tabs.SelectedTab = tabMain
             tbN_KOR.Focus()
             Exit Function
         ElseIf tbD_AVANS.Text.Trim.Length > 0 AndAlso tbD_OZHID.Text.Trim.Length = 0 Then
-            SOLTENOR.Message.Information("При указании срока возврата аванса необходимо указать ожидаемый срок.", "", Text)
+            BCCAS.Message.Information("При указании срока возврата аванса необходимо указать ожидаемый срок.", "", Text)
             tabs.SelectedTab = tabDop
             tbD_OZHID.Focus()
             Exit Function
@@ -480,7 +480,7 @@ Partial Public Class FrmOplata_VBKD
             FormatDateForEqual(tbD_AVANS.Text.Trim) < FormatDateForEqual(tbD_OZHID.Text.Trim) Then
             ' Reached when the advance-return date is earlier than the expected date. Equal dates
             ' pass.
-            SOLTENOR.Message.Information("Ожидаемый срок превышает срок возврата аванса.", "", Text)
+            BCCAS.Message.Information("Ожидаемый срок превышает срок возврата аванса.", "", Text)
             tabs.SelectedTab = tabDop
             tbD_OZHID.Focus()
             Exit Function
@@ -499,7 +499,7 @@ Partial Public Class FrmOplata_VBKD
         ' Other values pass.
         If cmbPRIZ_138.SelectedIndex = 2 Then
             If cmbPR_PRED_DOC.Text.Length = 0 Or (cmbPR_PRED_DOC.Text.Length > 0 AndAlso (cmbPR_PRED_DOC.Text.Substring(0, 1) = "1" Or cmbPR_PRED_DOC.Text.Substring(0, 1) = "5")) Then
-                SOLTENOR.Message.Information("В признаке представления документов необходимо указать одно из следующих значений: 2, 3, 4.", Text)
+                BCCAS.Message.Information("В признаке представления документов необходимо указать одно из следующих значений: 2, 3, 4.", Text)
                 tabs.SelectedTab = tabMain
                 cmbPR_PRED_DOC.Focus()
                 Exit Function
@@ -508,14 +508,14 @@ Partial Public Class FrmOplata_VBKD
 
         If tbD_SPR_PRED.Text.Trim.Length > 0 Then
             If Not CheckDate(Trim(tbD_SPR_PRED.Text)) Then
-                SOLTENOR.Message.Information("Некорректное значение даты представления документов, связанных с проведением операции.", Text)
+                BCCAS.Message.Information("Некорректное значение даты представления документов, связанных с проведением операции.", Text)
                 tabs.SelectedTab = tabMain
                 tbD_SPR_PRED.Focus()
                 Exit Function
             End If
             ' A date equal to gBaseDate is still allowed.
             If FormatDateForEqual(tbD_SPR_PRED.Text.Trim) > FormatDateForEqual(Format(gBaseDate, "dd.MM.yyyy")) Then
-                SOLTENOR.Message.Information("Дата представления документов, связанных с проведением операции, превышает текущую системную дату.", Text)
+                BCCAS.Message.Information("Дата представления документов, связанных с проведением операции, превышает текущую системную дату.", Text)
                 tbD_SPR_PRED.Focus()
                 Exit Function
             End If
@@ -527,7 +527,7 @@ Partial Public Class FrmOplata_VBKD
             ' Cash settlement excludes both the foreign-bank code and the foreign account; either
             ' one filled blocks saving.
             If (cmbKODS_IN_BANK.Text.Length > 0) Or (cmbZARUBEZH_SCHET.Text.Length > 0) Then
-                SOLTENOR.Message.Warning("Одновременное заполнение информации о проведении расчётов с нерезидентами в наличной форме " & _
+                BCCAS.Message.Warning("Одновременное заполнение информации о проведении расчётов с нерезидентами в наличной форме " & _
                     "и информации о проведении расчётов через счета резидента в банках за пределами РФ недопустимо.", Text)
                 tabs.SelectedTab = tabMain
                 cmbKODS_IN_BANK.Focus()
@@ -537,7 +537,7 @@ Partial Public Class FrmOplata_VBKD
 
             ' OrElse keeps Text(0) from being read on an empty value.
             If cmbPR_PRED_DOC.Text.Length = 0 OrElse cmbPR_PRED_DOC.Text(0) <> "4" Then
-                SOLTENOR.Message.Warning("При указании информации о проведении расчётов с нерезидентами в наличной форме " & _
+                BCCAS.Message.Warning("При указании информации о проведении расчётов с нерезидентами в наличной форме " & _
                     "признак представления документов должен иметь значение ""4"".", Text)
                 tabs.SelectedTab = tabMain
                 cmbPR_PRED_DOC.Focus()
@@ -550,13 +550,13 @@ Partial Public Class FrmOplata_VBKD
             Dim rn As String = cmbPR_CASH.Text.Substring(0, 2)
             Dim dir As String = cmbDIRECTION.Text.Substring(0, 1)
             If rn = "НС" AndAlso dir <> "1" Then
-                SOLTENOR.Message.Warning("При указанном признаке проведения расчётов с нерезидентами в наличной форме (""НС"") признак платежа должен иметь значение ""1"".", Text)
+                BCCAS.Message.Warning("При указанном признаке проведения расчётов с нерезидентами в наличной форме (""НС"") признак платежа должен иметь значение ""1"".", Text)
                 tabs.SelectedTab = tabMain
                 cmbDIRECTION.Focus()
                 Check = False
                 Exit Function
             ElseIf rn = "НК" AndAlso dir <> "1" AndAlso dir <> "2" Then
-                SOLTENOR.Message.Information("При указанном признаке проведения расчётов с нерезидентами в наличной форме (""НК"") признак платежа должен иметь значение ""1"" или ""2"".", Text)
+                BCCAS.Message.Information("При указанном признаке проведения расчётов с нерезидентами в наличной форме (""НК"") признак платежа должен иметь значение ""1"" или ""2"".", Text)
                 tabs.SelectedTab = tabMain
                 cmbDIRECTION.Focus()
                 Check = False
@@ -572,7 +572,7 @@ Partial Public Class FrmOplata_VBKD
             ' An account with an empty KODV skips the question. Only an explicit No stops; any
             ' other answer continues.
             If kodv <> "" And cmbVALP.Text <> kodv AndAlso _
-               SOLTENOR.Message.Question($"Валюта платежа {cmbVALP.Text} не соответствует значению {kodv} в сведениях о счете в банке-нерезиденте.",
+               BCCAS.Message.Question($"Валюта платежа {cmbVALP.Text} не соответствует значению {kodv} в сведениях о счете в банке-нерезиденте.",
                                 "Продолжить выполнение операции?", Text, True) = DialogResult.No Then
                 cmbZARUBEZH_SCHET.Focus()
                 Check = False

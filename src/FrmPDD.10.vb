@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
-Imports SOLTENOR
-Imports SOLTENOR.Parameters
+Imports BCCAS
+Imports BCCAS.Parameters
 Partial Public Class FrmPDD
     Inherits System.Windows.Forms.Form
 
@@ -11,9 +11,9 @@ Partial Public Class FrmPDD
         query.Parameters.AddWithValue("@BANK_ID", Current.Bank.ID)
         query.Parameters.AddWithValue("@RESIDENT_ID", _resident_id)
 
-        Dim ret As SOLTENOR.Security.ExecuteQueryInfo = SOLTENOR.Security.Sql.ExecuteQuery(query)
-        If ret.Status <> SOLTENOR.Security.ExecuteCommandStatus.Ok Then
-            SOLTENOR.Message.Error("Ошибка чтения информации Третьих лиц.", ret.Error, "Третьи лица")
+        Dim ret As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(query)
+        If ret.Status <> BCCAS.Security.ExecuteCommandStatus.Ok Then
+            BCCAS.Message.Error("Ошибка чтения информации Третьих лиц.", ret.Error, "Третьи лица")
         End If
         Dim row As DataRow = ret.DT.NewRow
         row("THIRD_PARTY_ID") = -1
@@ -76,7 +76,7 @@ Partial Public Class FrmPDD
             Dim cmd As SqlDataAdapter
             Try
                 cmd = New SqlDataAdapter("EXECUTE DOGOVOR_SELECT_BY_NPP  @BANK_ID     = @BANK_ID, @RESIDENT_ID = @RESIDENT_ID, @DOG_ID      = @DOG_ID, @DOG_NPP     = @DOG_NPP", gConString)
-                cmd.SelectCommand.Parameters.AddWithValue("@BANK_ID", SOLTENOR.Current.Bank.ID)
+                cmd.SelectCommand.Parameters.AddWithValue("@BANK_ID", BCCAS.Current.Bank.ID)
                 cmd.SelectCommand.Parameters.AddWithValue("@RESIDENT_ID", _resident_id)
                 cmd.SelectCommand.Parameters.AddWithValue("@DOG_ID", intNewDOG_ID)
                 cmd.SelectCommand.Parameters.AddWithValue("@DOG_NPP", intNewDOG_NPP)
@@ -452,12 +452,12 @@ Partial Public Class FrmPDD
                 ' A non-numeric value makes CInt throw, and the Catch shows the same message. Zero
                 ' and negative numbers are rejected here.
                 If CInt(cmbNumberSpravki.Text.Trim) <= 0 Then
-                    SOLTENOR.Message.Information("Некорректное значение номера Cправки о подтверждающих документах.", Text)
+                    BCCAS.Message.Information("Некорректное значение номера Cправки о подтверждающих документах.", Text)
                     cmbNumberSpravki.Focus()
                     Exit Sub
                 End If
             Catch ex As Exception
-                SOLTENOR.Message.Information("Некорректное значение номера Cправки о подтверждающих документах.", Text)
+                BCCAS.Message.Information("Некорректное значение номера Cправки о подтверждающих документах.", Text)
                 cmbNumberSpravki.Focus()
                 Exit Sub
             End Try
@@ -507,7 +507,7 @@ Partial Public Class FrmPDD
                 BtnClrPS.Enabled = False
 
             Else
-                SOLTENOR.Message.Information("Информация справки о ПД не найдена в базе данных.", "")
+                BCCAS.Message.Information("Информация справки о ПД не найдена в базе данных.", "")
                 cmbNumberSpravki.Text = ""
                 tbD_PRED.Text = ""
                 tbD_PRED_BANK.Text = ""

@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
-Imports SOLTENOR.Data.DataConstants
-Imports SOLTENOR
+Imports BCCAS.Data.DataConstants
+Imports BCCAS
 
 Partial Public Class FrmPDD
     Inherits System.Windows.Forms.Form
@@ -583,7 +583,7 @@ Partial Public Class FrmPDD
                 Dim RezultAutor As Boolean
                 ' The button caption is the state. The last argument is True to authorise and
                 ' False to cancel, so changing the caption text changes which action runs.
-                RezultAutor = FrmMDI_PD.Authorise(_resident_id, _pd_id, tbN_GTD.Text.Trim, SOLTENOR.Convert.Date.FromString(tbD_DOC.Text, "dd.MM.yyyy"), BtnAutor.Text = "Авторизовать")
+                RezultAutor = FrmMDI_PD.Authorise(_resident_id, _pd_id, tbN_GTD.Text.Trim, BCCAS.Convert.Date.FromString(tbD_DOC.Text, "dd.MM.yyyy"), BtnAutor.Text = "Авторизовать")
                 ' The caption and the authorisation time change only when Authorise reports
                 ' success. Otherwise the form keeps its previous state.
                 If RezultAutor = True Then

@@ -1,5 +1,5 @@
 Imports System.Data.SqlClient
-Imports SOLTENOR.Data
+Imports BCCAS.Data
 
 Partial Public Class FrmPS_Contract
     Inherits System.Windows.Forms.Form

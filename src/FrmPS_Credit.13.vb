@@ -1,8 +1,8 @@
 Imports System.Data.Sql
 Imports System.Data.SqlClient
-Imports SOLTENOR.Security
-Imports SOLTENOR.Security.SecurityService
-Imports SOLTENOR
+Imports BCCAS.Security
+Imports BCCAS.Security.SecurityService
+Imports BCCAS
 Imports System.Data.SqlTypes
 Imports System.Security.Cryptography
 

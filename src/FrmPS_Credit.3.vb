@@ -1,7 +1,7 @@
-Imports SOLTENOR.Security
+Imports BCCAS.Security
 Imports System.Data.SqlClient
 Imports ELSANOR.GLOBAL
-Imports SOLTENOR
+Imports BCCAS
 
 
 Partial Public Class FrmPS_Credit

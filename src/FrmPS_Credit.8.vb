@@ -1,4 +1,4 @@
-Imports SOLTENOR.PASPORT
+Imports BCCAS.PASPORT
 
 Partial Public Class FrmPS_Credit
     Inherits System.Windows.Forms.Form
@@ -35,12 +35,12 @@ Partial Public Class FrmPS_Credit
             Try
 
                 tmpCmd = "EXECUTE GRAF_VOZV_DELETE " & _
-                    " @BANK_ID     = " & SOLTENOR.Current.Bank.ID.ToString & ", " & _
+                    " @BANK_ID     = " & BCCAS.Current.Bank.ID.ToString & ", " & _
                     "@RESIDENT_ID = " & _resident_id.ToString & ", " & _
                     "@PS_ID       = " & _ps_id.ToString & ", " & _
                     "@GRAF_ID     = " & gridGRAF_VOZVR.Item(gridGRAF_VOZVR.CurrentRowIndex, _
                     TSGrids.GetColNumberByName(tsgridGRAF_VOZVR, tsgridGRAF_VOZVRColumnsCount, "GRAF_ID")) & "," & _
-                    " @UID		   = " & SOLTENOR.Current.User.UID.ToString & "," & _
+                    " @UID		   = " & BCCAS.Current.User.UID.ToString & "," & _
                     " @RC          = 0"
 
                 myDataAdapter = New SqlClient.SqlDataAdapter(tmpCmd, gConString)
@@ -228,7 +228,7 @@ Partial Public Class FrmPS_Credit
 
         Try
 
-            tmpCmd = "EXECUTE GRAF_PLAT_SELECT  @BANK_ID     = " & SOLTENOR.Current.Bank.ID.ToString & ", " & _
+            tmpCmd = "EXECUTE GRAF_PLAT_SELECT  @BANK_ID     = " & BCCAS.Current.Bank.ID.ToString & ", " & _
                 "@RESIDENT_ID = " & _resident_id.ToString & ", " & _
                 "@PS_ID       = " & _ps_id.ToString
 
@@ -265,7 +265,7 @@ Partial Public Class FrmPS_Credit
 
             ' This check runs after the row-count check, so audit users never get Edit or Delete,
             ' even when rows exist.
-            If SOLTENOR.Current.User.IsAUDIT Then
+            If BCCAS.Current.User.IsAUDIT Then
                 btnEdit63.Enabled = False
                 btnDel63.Enabled = False
             End If
@@ -367,13 +367,13 @@ Partial Public Class FrmPS_Credit
                 ' used. GRAF_ID and RC are passed as 0 as placeholders. The procedure reports its
                 ' outcome in the RC column of its result set.
                 tmpCmd = "EXECUTE GRAF_PLAT_INSERT" & _
-                " @BANK_ID       = " & SOLTENOR.Current.Bank.ID.ToString & ", " & _
+                " @BANK_ID       = " & BCCAS.Current.Bank.ID.ToString & ", " & _
                 "@RESIDENT_ID   = " & _resident_id.ToString & ", " & _
                 "@PS_ID         = " & _ps_id.ToString & ", " & _
                 "@D_PLAT        = " & FormatDateForSQL(tbD_PLAT.Text) & ", " & _
                 "@SUMK          = " & FormatSumForSQL(tbSUMP.Text.Trim) & ", " & _
                 "@VALK          = " & IIf(Len(Trim(CmbVALK63.Text)) = 0, "NULL", "@pVALK") & ", " & _
-                " @UID		    = " & SOLTENOR.Current.User.UID.ToString & "," & _
+                " @UID		    = " & BCCAS.Current.User.UID.ToString & "," & _
                 " @GRAF_ID       = 0," & _
                 " @RC            = 0"
 
@@ -443,7 +443,7 @@ Partial Public Class FrmPS_Credit
 
                 ' GRAF_ID is taken from the row currently selected in the grid. The date, sum and
                 ' currency come from the edit fields.
-                tmpCmd = "EXECUTE GRAF_PLAT_UPDATE @BANK_ID       = " & SOLTENOR.Current.Bank.ID.ToString & ", " & _
+                tmpCmd = "EXECUTE GRAF_PLAT_UPDATE @BANK_ID       = " & BCCAS.Current.Bank.ID.ToString & ", " & _
                 "@RESIDENT_ID   = " & _resident_id.ToString & ", " & _
                 "@PS_ID         = " & _ps_id.ToString & ", " & _
                 "@GRAF_ID       = " & Trim(CStr(gridGRAF_PLAT.Item(gridGRAF_PLAT.CurrentRowIndex, _
@@ -451,7 +451,7 @@ Partial Public Class FrmPS_Credit
                  "@D_PLAT        = " & FormatDateForSQL(tbD_PLAT.Text) & ", " & _
                  "@SUMK          = " & FormatSumForSQL(tbSUMP.Text.Trim) & ", " & _
                  "@VALK          = " & IIf(Len(Trim(CmbVALK63.Text)) = 0, "NULL", "@pVALK") & ", " & _
-                 " @UID		   = " & SOLTENOR.Current.User.UID.ToString & "," & _
+                 " @UID		   = " & BCCAS.Current.User.UID.ToString & "," & _
                  " @RC            = 0"
 
                 myDataAdapter = New SqlClient.SqlDataAdapter(tmpCmd, gConString)

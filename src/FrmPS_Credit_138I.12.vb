@@ -1,4 +1,4 @@
-Imports SOLTENOR
+Imports BCCAS
 Imports CrystalDecisions.CrystalReports.Engine
 Partial Public Class FrmPS_Credit_138I
     Inherits Form
@@ -128,18 +128,18 @@ Partial Public Class FrmPS_Credit_138I
             Exit Function
         ElseIf cmbKodContract.Text.Length > 0 AndAlso _dog_type.Length > 0 AndAlso _
             cmbKodContract.Text.Substring(0, 1) <> _dog_type AndAlso _
-            SOLTENOR.Message.Question("Внимание!" & vbNewLine & vbNewLine & "Код вида кредитного договора в номере ПС не соответствует коду вида кредитного договора в условиях договора.", "Продолжить?", Me.Text, True) = Windows.Forms.DialogResult.No Then
+            BCCAS.Message.Question("Внимание!" & vbNewLine & vbNewLine & "Код вида кредитного договора в номере ПС не соответствует коду вида кредитного договора в условиях договора.", "Продолжить?", Me.Text, True) = Windows.Forms.DialogResult.No Then
             TabPS_Credit.SelectedTab = TabContractRekvizit
             btnFindDogovor.Focus()
             Exit Function
         ElseIf tbF2_R3_G10.Text.Trim.Length = 0 Then
             TabPS_Credit.SelectedTab = TabContractRekvizit
-            SOLTENOR.Message.Error("Не указан код срока привлечения (предоставления) денежных средств.", "Измените сведения кредитного договора.", Me.Text)
+            BCCAS.Message.Error("Не указан код срока привлечения (предоставления) денежных средств.", "Измените сведения кредитного договора.", Me.Text)
             btnEditDogovor.Focus()
             Exit Function
         ElseIf tbF2_R3_G10.Text.Trim(0) = "5" Then
             TabPS_Credit.SelectedTab = TabContractRekvizit
-            SOLTENOR.Message.Error("Код срока привлечения (предоставления) денежных средств ""5"" отсутствует в списке действующих кодов Инструкции Банка России №138-И.", "Измените сведения кредитного договора.", Me.Text)
+            BCCAS.Message.Error("Код срока привлечения (предоставления) денежных средств ""5"" отсутствует в списке действующих кодов Инструкции Банка России №138-И.", "Измените сведения кредитного договора.", Me.Text)
             btnEditDogovor.Focus()
             Exit Function
         Else

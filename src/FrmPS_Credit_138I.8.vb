@@ -1,4 +1,4 @@
-Imports SOLTENOR.Data
+Imports BCCAS.Data
 Imports System.Data.SqlClient
 Imports System.Math
 
@@ -55,7 +55,7 @@ Partial Public Class FrmPS_Credit_138I
 
             Dim str As String = _
                    "EXECUTE PS_UPDATE " +
-                   "@BANK_ID        = " & SOLTENOR.Current.Bank.ID.ToString + ", " +
+                   "@BANK_ID        = " & BCCAS.Current.Bank.ID.ToString + ", " +
                    "@RESIDENT_ID    = " & _resident_id.ToString & ", " +
                    "@PS_ID          = " & _ps_id.ToString & ", " + _
                    "@DOG_ID         = " & _dog_id.ToString & ", " + _
@@ -87,7 +87,7 @@ Partial Public Class FrmPS_Credit_138I
                        " @FIO_UPOLNOMB   = " & IIf(cmbFIOUpolnomB.Text.Trim.Length = 0, "NULL", "'" & FormatApostropheForSQL(cmbFIOUpolnomB.Text.Trim) & "'") & "," + _
                        " @DOL_UPOLNOMB   = " & IIf(tbDOLUpolnomB.Text.Trim.Length = 0, "NULL", "'" & FormatApostropheForSQL(tbDOLUpolnomB.Text.Trim) & "'") & "," + _
                        " @D_UPOLNOMB     = " & FormatDateForSQL(tbDatePodpisiB.Text) & "," + _
-                       " @UID		     = " & SOLTENOR.Current.User.UID.ToString & "," + _
+                       " @UID		     = " & BCCAS.Current.User.UID.ToString & "," + _
                        " @PRIM           = " & IIf(tbPRIM.Text.Trim.Length = 0, "NULL", "'" & FormatApostropheForSQL(tbPRIM.Text.Trim) & "'") & "," + _
                        " @VID_USLUG      = " & IIf(cmbVID_USLUG.Text.Trim.Length = 0, "NULL", "'" & FormatApostropheForSQL(cmbVID_USLUG.Text.Trim) & "'") & "," + _
                        " @NAMER	        = " & IIf(tbNameR.Text.Trim.Length = 0, "NULL", "'" & FormatApostropheForSQL(tbNameR.Text.Trim) & "'") & "," + _

@@ -23,7 +23,7 @@ Partial Public Class FrmPS_SALDO
             ' An empty result is caught here, before Excel is started, so no blank workbook is
             ' ever opened.
             If CountRez = 0 Then
-                SOLTENOR.Message.Information("Информация не найдена по указанным условиям отбора информации.", "Измените условия отбора информации.", Me.Text)
+                BCCAS.Message.Information("Информация не найдена по указанным условиям отбора информации.", "Измените условия отбора информации.", Me.Text)
                 Exit Sub
             End If
 
@@ -36,7 +36,7 @@ Partial Public Class FrmPS_SALDO
                 m_excel = CreateObject("Excel.Application")
             Catch ex As Exception
                 m_excel = Nothing
-                SOLTENOR.Message.Information("На Вашем компьютере не установлен Microsoft Excel.", Me.Text)
+                BCCAS.Message.Information("На Вашем компьютере не установлен Microsoft Excel.", Me.Text)
                 Exit Sub
             End Try
             Dim i_err As Integer
@@ -53,7 +53,7 @@ Partial Public Class FrmPS_SALDO
             ' The legacy format is limited to 65,536 rows per sheet, so larger results are refused
             ' before any workbook is created.
             If ExcelExt = "xls" AndAlso Row_max > 65536 Then
-                SOLTENOR.Message.Information("Количество строк, возвращенных запросом, превышает 65 536." & vbCrLf & "MS Excel имеет ограничение - не более 65 536 строк.", "Укажите дополнительные условия для уменьшения количества строк, возвращаемых запросом.", Me.Text)
+                BCCAS.Message.Information("Количество строк, возвращенных запросом, превышает 65 536." & vbCrLf & "MS Excel имеет ограничение - не более 65 536 строк.", "Укажите дополнительные условия для уменьшения количества строк, возвращаемых запросом.", Me.Text)
                 Exit Sub
             End If
 

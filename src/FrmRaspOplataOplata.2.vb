@@ -1,4 +1,4 @@
-Imports SOLTENOR, SOLTENOR.Data
+Imports BCCAS, BCCAS.Data
 
 Partial Public Class FrmRaspOplataOplata
     Inherits System.Windows.Forms.Form

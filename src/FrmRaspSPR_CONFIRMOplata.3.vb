@@ -1,7 +1,7 @@
 Option Explicit On
 
 Imports System.Data.SqlClient
-Imports SOLTENOR
+Imports BCCAS
 
 Partial Public Class FrmRaspSPR_CONFIRMOplata
     Inherits Form
@@ -289,9 +289,9 @@ Partial Public Class FrmRaspSPR_CONFIRMOplata
             .AddWithValue("@PD_ID", _PD_id)
         End With
 
-        Dim eqi As SOLTENOR.Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmd)
+        Dim eqi As BCCAS.Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmd)
 
-        If eqi.Status <> SOLTENOR.Security.ExecuteCommandStatus.Success Then
+        If eqi.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             Message.Error("Произошла ошибка при считывании информации платежей из базы данных.", eqi.Error, "Список платежей, распределённых на данный ПД")
             Return
         End If
@@ -330,9 +330,9 @@ Partial Public Class FrmRaspSPR_CONFIRMOplata
             .AddWithValue("@FLAG_SELECT", intTYPE_PD)
         End With
 
-        Dim eqi As SOLTENOR.Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmd)
+        Dim eqi As BCCAS.Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmd)
 
-        If eqi.Status <> SOLTENOR.Security.ExecuteCommandStatus.Success Then
+        If eqi.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             Message.Error("Произошла ошибка при считывании информации платежей из базы данных.", eqi.Error, "Список нераспределённых платежей")
             Return
         End If

@@ -1,9 +1,9 @@
 Imports System.Runtime.CompilerServices
 Imports CrystalDecisions.CrystalReports.Engine
 Imports CrystalDecisions.Shared
-Imports SOLTENOR.Security
-Imports SOLTENOR
-Imports SOLTENOR.Core
+Imports BCCAS.Security
+Imports BCCAS
+Imports BCCAS.Core
 Imports System.Windows.Forms
 Imports System.Drawing
 Imports System.Data
@@ -33,10 +33,10 @@ Partial Public Class FrmReportViewer
     cmd.Parameters.AddWithValue("@NSET", Current.User.NSet)
     cmd.Parameters.AddWithValue("@RESIDENT_ID", RESIDENT_ID)
     cmd.Parameters.AddWithValue("@PS_ID", PS_ID)
-    Dim qi As ExecuteQueryInfo = SOLTENOR.Security.Sql.ExecuteQuery(cmd)
+    Dim qi As ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmd)
 
     If (qi.Status <> ExecuteCommandStatus.Success) Then _
-      SOLTENOR.Message.Error("Ошибка при формировании отчёта.", qi.Error, "")
+      BCCAS.Message.Error("Ошибка при формировании отчёта.", qi.Error, "")
 
     ' Set the table name before SetDataSource so the data binds to the report table of that name.
     qi.DT.TableName = "SPR_CONFIRM_SELECT_DOUBLE"
@@ -75,7 +75,7 @@ Partial Public Class FrmReportViewer
           rpt.ExportToDisk(FORMAT, FileName & FileExt)
           rpt.Dispose()
         Catch ex As Exception
-          SOLTENOR.Message.Error("Произошла ошибка при сохранении отчета """ & "Список ПД, введённых более одного раза" & """." & vbNewLine & "Не удалось сформировать файл: " & vbNewLine & FileName & FileExt & vbNewLine & "Возможно, файл открыт другой программой.", ex, "Отчет " & rpt.ResourceName)
+          BCCAS.Message.Error("Произошла ошибка при сохранении отчета """ & "Список ПД, введённых более одного раза" & """." & vbNewLine & "Не удалось сформировать файл: " & vbNewLine & FileName & FileExt & vbNewLine & "Возможно, файл открыт другой программой.", ex, "Отчет " & rpt.ResourceName)
         End Try
     End Select
   End Sub
@@ -97,10 +97,10 @@ Partial Public Class FrmReportViewer
     cmd.Parameters.AddWithValue("@RESIDENT_ID", CInt(RESIDENT_ID))
     cmd.Parameters.AddWithValue("@PS_ID", CInt(PS_ID))
     cmd.Parameters.AddWithValue("@SPR_ID", CInt(SPR_ID))
-    Dim qi As ExecuteQueryInfo = SOLTENOR.Security.Sql.ExecuteQuery(cmd)
+    Dim qi As ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmd)
 
     If (qi.Status <> ExecuteCommandStatus.Success) Then _
-      SOLTENOR.Message.Error("Ошибка при формировании отчёта.", qi.Error, "")
+      BCCAS.Message.Error("Ошибка при формировании отчёта.", qi.Error, "")
 
     qi.DT.TableName = "SPR_CONFIRM_SELECT_BY_ID"
     rpt.SetDataSource(qi.DT)
@@ -112,11 +112,11 @@ Partial Public Class FrmReportViewer
     cmdSign.Parameters.AddWithValue("@RESIDENT_ID", CInt(RESIDENT_ID))
     cmdSign.Parameters.AddWithValue("@PS_ID", CInt(PS_ID))
     cmdSign.Parameters.AddWithValue("@SPR_ID", CInt(SPR_ID))
-    Dim qsign As ExecuteQueryInfo = SOLTENOR.Security.Sql.ExecuteQuery(cmdSign)
+    Dim qsign As ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmdSign)
     qsign.DT.TableName = "SPR_CONFIRM_SELECT_SIGN"
 
     If (qsign.Status <> ExecuteCommandStatus.Success) Then _
-      SOLTENOR.Message.Error("Ошибка при формировании отчёта.", qsign.Error, "")
+      BCCAS.Message.Error("Ошибка при формировании отчёта.", qsign.Error, "")
 #End Region
 
 #Region "Примечание"
@@ -127,11 +127,11 @@ Partial Public Class FrmReportViewer
     cmdNote.Parameters.AddWithValue("@RESIDENT_ID", CInt(RESIDENT_ID))
     cmdNote.Parameters.AddWithValue("@PS_ID", CInt(PS_ID))
     cmdNote.Parameters.AddWithValue("@SPR_ID", CInt(SPR_ID))
-    Dim qnote As ExecuteQueryInfo = SOLTENOR.Security.Sql.ExecuteQuery(cmdNote)
+    Dim qnote As ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmdNote)
     qnote.DT.TableName = "SPR_CONFIRM_SELECT_BY_ID"
 
     If (qnote.Status <> ExecuteCommandStatus.Success) Then _
-      SOLTENOR.Message.Error("Ошибка при формировании отчёта.", qnote.Error, "")
+      BCCAS.Message.Error("Ошибка при формировании отчёта.", qnote.Error, "")
 #End Region
 
 #Region "ЭП"
@@ -237,7 +237,7 @@ Partial Public Class FrmReportViewer
           rpt.ExportToDisk(FORMAT, FileName & FileExt)
           rpt.Dispose()
         Catch ex As Exception
-          SOLTENOR.Message.Error("Произошла ошибка при формировании печатной формы СПД (181-И)." & vbNewLine & "Не удалось сформировать файл: " & vbNewLine & FileName & FileExt & vbNewLine & "Возможно, файл открыт другой программой.", ex, "Отчет " & rpt.ResourceName)
+          BCCAS.Message.Error("Произошла ошибка при формировании печатной формы СПД (181-И)." & vbNewLine & "Не удалось сформировать файл: " & vbNewLine & FileName & FileExt & vbNewLine & "Возможно, файл открыт другой программой.", ex, "Отчет " & rpt.ResourceName)
         End Try
     End Select
   End Sub
@@ -258,10 +258,10 @@ Partial Public Class FrmReportViewer
     cmd.Parameters.AddWithValue("@RESIDENT_ID", CInt(RESIDENT_ID))
     cmd.Parameters.AddWithValue("@PS_ID", CInt(PS_ID))
     cmd.Parameters.AddWithValue("@SPR_ID", CInt(SPR_ID))
-    Dim qi As ExecuteQueryInfo = SOLTENOR.Security.Sql.ExecuteQuery(cmd)
+    Dim qi As ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmd)
 
     If (qi.Status <> ExecuteCommandStatus.Success) Then _
-      SOLTENOR.Message.Error("Ошибка при формировании отчёта.", qi.Error, "")
+      BCCAS.Message.Error("Ошибка при формировании отчёта.", qi.Error, "")
 
     qi.DT.TableName = "SPR_CONFIRM_SELECT_BY_ID"
     rpt.SetDataSource(qi.DT)
@@ -273,11 +273,11 @@ Partial Public Class FrmReportViewer
     cmdSign.Parameters.AddWithValue("@RESIDENT_ID", CInt(RESIDENT_ID))
     cmdSign.Parameters.AddWithValue("@PS_ID", CInt(PS_ID))
     cmdSign.Parameters.AddWithValue("@SPR_ID", CInt(SPR_ID))
-    Dim qsign As ExecuteQueryInfo = SOLTENOR.Security.Sql.ExecuteQuery(cmdSign)
+    Dim qsign As ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmdSign)
     qsign.DT.TableName = "SPR_CONFIRM_SELECT_SIGN"
 
     If (qsign.Status <> ExecuteCommandStatus.Success) Then _
-      SOLTENOR.Message.Error("Ошибка при формировании отчёта.", qsign.Error, "")
+      BCCAS.Message.Error("Ошибка при формировании отчёта.", qsign.Error, "")
 #End Region
 
 #Region "Примечание"
@@ -286,11 +286,11 @@ Partial Public Class FrmReportViewer
     cmdNote.Parameters.AddWithValue("@RESIDENT_ID", CInt(RESIDENT_ID))
     cmdNote.Parameters.AddWithValue("@PS_ID", CInt(PS_ID))
     cmdNote.Parameters.AddWithValue("@SPR_ID", CInt(SPR_ID))
-    Dim qnote As ExecuteQueryInfo = SOLTENOR.Security.Sql.ExecuteQuery(cmdNote)
+    Dim qnote As ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmdNote)
     qnote.DT.TableName = "SPR_CONFIRM_SELECT_BY_ID"
 
     If (qnote.Status <> ExecuteCommandStatus.Success) Then _
-      SOLTENOR.Message.Error("Ошибка при формировании отчёта.", qnote.Error, "")
+      BCCAS.Message.Error("Ошибка при формировании отчёта.", qnote.Error, "")
 #End Region
 
 #Region "ЭП"
@@ -380,7 +380,7 @@ Partial Public Class FrmReportViewer
           rpt.ExportToDisk(FORMAT, FileName & FileExt)
           rpt.Dispose()
         Catch ex As Exception
-          SOLTENOR.Message.Error("Произошла ошибка при формировании печатной формы СПД." & vbNewLine & "Не удалось сформировать файл: " & vbNewLine & FileName & FileExt & vbNewLine & "Возможно, файл открыт другой программой.", ex, "Отчет " & rpt.ResourceName)
+          BCCAS.Message.Error("Произошла ошибка при формировании печатной формы СПД." & vbNewLine & "Не удалось сформировать файл: " & vbNewLine & FileName & FileExt & vbNewLine & "Возможно, файл открыт другой программой.", ex, "Отчет " & rpt.ResourceName)
         End Try
     End Select
 

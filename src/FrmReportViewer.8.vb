@@ -3,7 +3,7 @@ Imports CrystalDecisions.CrystalReports.Engine
 Imports System.Data.SqlClient
 Imports System.IO
 Imports CrystalDecisions.Windows.Forms
-Imports SOLTENOR
+Imports BCCAS
 
 Partial Public Class FrmReportViewer
     Inherits System.Windows.Forms.Form

@@ -1,5 +1,5 @@
 Imports System.Net.Mail
-Imports SOLTENOR
+Imports BCCAS
 Imports System.Data.SqlClient
 Imports DataBase
 Imports CrystalDecisions.CrystalReports.Engine
@@ -97,7 +97,7 @@ Partial Public Class FrmSPR_CONFIRMD
                     ' below reports that as an add error. @PD_ID and @RC are sent as 0; the values
                     ' actually used are read back from the returned row.
                     Dim TextSQL As String = "EXECUTE SPR_CONFIRM_INSERT " _
-                                            & "@BANK_ID       = " & SOLTENOR.Current.Bank.ID.ToString & _
+                                            & "@BANK_ID       = " & BCCAS.Current.Bank.ID.ToString & _
                                                                ", @RESIDENT_ID   = " & _resident_id.ToString & _
                                                                ", @PS_ID         = " & _ps_id.ToString & _
                                                                ", @SPR_ID        = " & CInt(tbNumberSpravki.Text.Trim).ToString & _
@@ -130,7 +130,7 @@ Partial Public Class FrmSPR_CONFIRMD
                                                                ",  @D_AUTHORISE	 = NULL" & _
                                                                ",  @KONTR_SROK    = " & IIf(cmbKONTR_SROK.Text.Trim.Length = 0, "NULL", ("'" & cmbKONTR_SROK.Text.Trim.ToUpper.Replace("'", "''") & "'")) & _
                                                                ", " & _
-                                                               " @UID		     = " & SOLTENOR.Current.User.UID.ToString & _
+                                                               " @UID		     = " & BCCAS.Current.User.UID.ToString & _
                                                                "," & _
                                                                " @TYPE          = " & [TYPE] & _
                                                                " , " & _
@@ -291,7 +291,7 @@ Partial Public Class FrmSPR_CONFIRMD
                     ' two SELNEZO values use If rather than IIf, so CInt runs only on non-empty
                     ' text. Non-numeric text still throws and is caught below.
                     Dim TextSQL As String = "EXECUTE SPR_CONFIRM_UPDATE " _
-                                            & "@BANK_ID       = " & SOLTENOR.Current.Bank.ID.ToString & _
+                                            & "@BANK_ID       = " & BCCAS.Current.Bank.ID.ToString & _
                                                                ", @RESIDENT_ID   = " & _resident_id.ToString & _
                                                                ", @PD_ID         = " & _pd_id.ToString & _
                                                                ", @PS_ID         = " & _ps_id.ToString & _
@@ -321,7 +321,7 @@ Partial Public Class FrmSPR_CONFIRMD
                                                                ", @UNI_ID        = " & IIf(tbUNI_ID.Text.Trim.Length = 0, "NULL", "'" & FormatApostropheForSQL(tbUNI_ID.Text.Trim) & "'").ToString & _
                                                                ", @SPR_ID_SELNEZO	= " & If(tbSPR_ID_SELNEZO.Text.Trim.Length = 0, "NULL", CInt(tbSPR_ID_SELNEZO.Text.Trim).ToString) & "," & _
                                                                " @NPP_SELNEZO		= " & If(tbNPP_SELNEZO.Text.Trim.Length = 0, "NULL", CInt(tbNPP_SELNEZO.Text.Trim).ToString) & "," & _
-                                                               " @UID		     = " & SOLTENOR.Current.User.UID.ToString & _
+                                                               " @UID		     = " & BCCAS.Current.User.UID.ToString & _
                                                                "," & _
                                                                " @KONTR_SROK    = " & IIf(cmbKONTR_SROK.Text.Trim.Length = 0, "NULL", ("'" & cmbKONTR_SROK.Text.Trim.ToUpper.Replace("'", "''") & "'")) & _
                                                                ", " & _

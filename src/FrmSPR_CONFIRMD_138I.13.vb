@@ -1,8 +1,8 @@
 Imports System.Data.SqlClient
 
-Imports SOLTENOR
-Imports SOLTENOR.Data
-Imports SOLTENOR.Security
+Imports BCCAS
+Imports BCCAS.Data
+Imports BCCAS.Security
 
 Partial Public Class FrmSPR_CONFIRMD_138I
     Inherits System.Windows.Forms.Form
@@ -366,7 +366,7 @@ Partial Public Class FrmSPR_CONFIRMD_138I
         Me.tbPRIM_VBK.Text = Me.tbPRIM_VBK.Text.Trim
 
         Dim cmd As SqlCommand
-        cmd = SOLTENOR.Current.Sql.NewSqlCommand("dbo.SPR_CONFIRM_PRIM_VBK_SPLIT", CommandType.StoredProcedure)
+        cmd = BCCAS.Current.Sql.NewSqlCommand("dbo.SPR_CONFIRM_PRIM_VBK_SPLIT", CommandType.StoredProcedure)
         With cmd.Parameters
             .AddWithValue("@KODD", cmbKODD.Text)
             ' DBNull when LN_PS is empty; otherwise the character at index 19, the same one
@@ -383,9 +383,9 @@ Partial Public Class FrmSPR_CONFIRMD_138I
             .Add("@PR_NEVOZVR", SqlDbType.Char, 1).Direction = ParameterDirection.Output
         End With
 
-        Dim info As ExecuteInfo = SOLTENOR.Security.Sql.ExecuteCommand(cmd)
+        Dim info As ExecuteInfo = BCCAS.Security.Sql.ExecuteCommand(cmd)
         If info.Status <> ExecuteCommandStatus.Complete Then
-            SOLTENOR.Message.Error("Ошибка при проверке корректного заполнения примечания.", info.Error, Me.Text)
+            BCCAS.Message.Error("Ошибка при проверке корректного заполнения примечания.", info.Error, Me.Text)
             Exit Sub
         End If
 

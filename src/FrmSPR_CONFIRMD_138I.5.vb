@@ -1,8 +1,8 @@
-Imports SOLTENOR.Service
+Imports BCCAS.Service
 Imports ClosedXML.Excel
-Imports SOLTENOR.BLL
-Imports SOLTENOR.Data
-Imports SOLTENOR
+Imports BCCAS.BLL
+Imports BCCAS.Data
+Imports BCCAS
 
 Partial Public Class FrmSPR_CONFIRMD_138I
     Inherits System.Windows.Forms.Form
@@ -44,7 +44,7 @@ Partial Public Class FrmSPR_CONFIRMD_138I
 
         Try
             sSQL = "EXECUTE SPR_CONFIRM_CHECK_VIOLATIONS " & _
-                   " @BANK_ID	    = " & SOLTENOR.Current.Bank.ID.ToString & _
+                   " @BANK_ID	    = " & BCCAS.Current.Bank.ID.ToString & _
                    ",  @RESIDENT_ID   = " & _resident_id.ToString & _
                    ",  @PS_ID         = " & _ps_id.ToString & _
                    ", @PD_ID         = " & PD_ID & _

@@ -1,5 +1,5 @@
 Imports System.ComponentModel
-Imports SOLTENOR
+Imports BCCAS
 Imports System.Data.SqlClient
 
 Partial Public Class FrmSPR_CONFIRMD_181I
@@ -34,9 +34,9 @@ Partial Public Class FrmSPR_CONFIRMD_181I
             .Add("@PR_NEVOZVR", SqlDbType.Char, 1).Direction = ParameterDirection.Output
         End With
 
-        Dim info = SOLTENOR.Security.Sql.ExecuteCommand(com)
+        Dim info = BCCAS.Security.Sql.ExecuteCommand(com)
         If info.Status <> 0 Then
-            SOLTENOR.Message.Error("Ошибка при проверке корректного заполнения примечания.", info.Error, Me.Text)
+            BCCAS.Message.Error("Ошибка при проверке корректного заполнения примечания.", info.Error, Me.Text)
         Else
             Dim msgDU As String = ""
             ' The ДТ details are not moved into any field. On Yes they are only dropped from the
@@ -67,7 +67,7 @@ Partial Public Class FrmSPR_CONFIRMD_181I
             ' A failed call shows the error and also leaves the note untouched apart from the
             ' trim.
             If msgDU.Length > 0 Or msgOther.Length > 0 Then
-                Select Case SOLTENOR.Message.Question("В поле ""Иная дополнительная информации (примечание)"" содержится избыточная информация." & vbNewLine & vbNewLine &
+                Select Case BCCAS.Message.Question("В поле ""Иная дополнительная информации (примечание)"" содержится избыточная информация." & vbNewLine & vbNewLine &
                                                    If(msgDU.Length > 0, msgDU & If(msgOther.Length > 0, vbNewLine & msgOther, ""), msgOther),
                                                    If(msgOther.Length > 0, "Исключить избыточную информацию из поля ""Иная дополнительная информации (примечание)"" и отразить в соответствующих полях?",
                                                                            "Исключить избыточную информацию из поля ""Иная дополнительная информации (примечание)""?"),
@@ -162,9 +162,9 @@ Partial Public Class FrmSPR_CONFIRMD_181I
         Dim com As SqlCommand = Current.Sql.NewSqlCommand("dbo.THIRD_PARTY_SELECT", CommandType.StoredProcedure)
         com.Parameters.AddWithValue("@BANK_ID", Current.Bank.ID)
         com.Parameters.AddWithValue("@RESIDENT_ID", _resident_id)
-        Dim info = SOLTENOR.Security.Sql.ExecuteQuery(com)
+        Dim info = BCCAS.Security.Sql.ExecuteQuery(com)
         If info.Status <> 0 Then
-            SOLTENOR.Message.Error("Ошибка чтения информации Третьих лиц.", info.Error, "Третьи лица")
+            BCCAS.Message.Error("Ошибка чтения информации Третьих лиц.", info.Error, "Третьи лица")
         End If
 
         ' The blank row with ID -1 goes first so that "no third party" can be chosen. The change

@@ -1,5 +1,5 @@
 #Region "   Imports"
-Imports SOLTENOR.Data
+Imports BCCAS.Data
 #End Region
 
 Partial Public Class FrmSPR_VAL_OPRD_181I
@@ -647,7 +647,7 @@ Partial Public Class FrmSPR_VAL_OPRD_181I
 
 #Region "btnPRIZ_REASON_KOR_info"
     Private Sub btnPRIZ_REASON_KOR_info_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPRIZ_REASON_KOR_info.Click
-        SOLTENOR.Message.Information("Указание причины коррекировки позволяет выявлять нарушения валютного законодательства:" & vbNewLine & _
+        BCCAS.Message.Information("Указание причины коррекировки позволяет выявлять нарушения валютного законодательства:" & vbNewLine & _
                                   "- 181-И пункт 2.20 при изменении кода ВО;" & vbNewLine & _
                                   "- 181-И пункт 2.24 при изменении ожидаемого срока;" & vbNewLine & _
                                   "- 181-И пункт 2.20 и пункт 2.24 при одновременном изменении кода ВО и ожидаемого срока.", _

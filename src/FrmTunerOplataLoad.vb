@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 Imports System.Data.Common
 Imports System.Data.OleDb
 Imports System.Data
-Imports SOLTENOR.Data.Utilits
+Imports BCCAS.Data.Utilits
 Public Class FrmTunerOplataLoad
 
 #Region "Закладка Прочее"
@@ -22,7 +22,7 @@ Public Class FrmTunerOplataLoad
 
 
         ' Audit users can open the form and see the settings, but cannot save them.
-        If SOLTENOR.Current.User.IsAUDIT Then
+        If BCCAS.Current.User.IsAUDIT Then
             btnSave.Enabled = False
 
         End If

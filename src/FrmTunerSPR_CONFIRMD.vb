@@ -80,7 +80,7 @@ Public Class FrmTunerSPR_CONFIRMD
     Private Sub FrmTunerSPR_CONFIRMD_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Audit users can still open the form, switch modes and look at the settings. Only saving
         ' is blocked.
-        If SOLTENOR.Current.User.IsAUDIT Then btnSave.Enabled = False
+        If BCCAS.Current.User.IsAUDIT Then btnSave.Enabled = False
         ' Setting the index from its initial -1 to 0 raises cmbMode_SelectedIndexChanged, which
         ' also loads the ADD state.
         cmbMode.SelectedIndex = 0

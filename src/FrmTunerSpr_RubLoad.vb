@@ -10,7 +10,7 @@ Public Class FrmTunerSpr_RubLoad
 
     Private Sub FrmTunerSpr_RubLoad_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Auditors can view the settings but cannot save them.
-        If SOLTENOR.Current.User.IsAUDIT Then
+        If BCCAS.Current.User.IsAUDIT Then
             btnSave.Enabled = False
         End If
         TabNotVisible.Dispose()

@@ -1,9 +1,9 @@
 Imports System.IO
-Imports SOLTENOR
-Imports SOLTENOR.Data
-Imports SOLTENOR.Convert
-Imports SOLTENOR.Security
-Imports SOLTENOR.Message
+Imports BCCAS
+Imports BCCAS.Data
+Imports BCCAS.Convert
+Imports BCCAS.Security
+Imports BCCAS.Message
 Imports System.ComponentModel
 Imports System.Data.SqlClient
 

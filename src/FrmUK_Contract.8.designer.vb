@@ -252,7 +252,7 @@ Partial Class FrmUK_Contract
         '
         Me.GridViewTextBoxColumn3.ContentAligment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         Me.GridViewTextBoxColumn3.ContentSpaceChar = Global.Microsoft.VisualBasic.ChrW(0)
-        Me.GridViewTextBoxColumn3.ContentStyle = SOLTENOR.Data.GridViewTextBoxColumn.StyleFormat.[Date]
+        Me.GridViewTextBoxColumn3.ContentStyle = BCCAS.Data.GridViewTextBoxColumn.StyleFormat.[Date]
         Me.GridViewTextBoxColumn3.DataPropertyName = "DATE_F"
         DataGridViewCellStyle67.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle67.Format = "dd.MM.yyyy"
@@ -529,7 +529,7 @@ Partial Class FrmUK_Contract
         '
         Me.INFO_DATE.ContentAligment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         Me.INFO_DATE.ContentSpaceChar = Global.Microsoft.VisualBasic.ChrW(0)
-        Me.INFO_DATE.ContentStyle = SOLTENOR.Data.GridViewTextBoxColumn.StyleFormat.[Date]
+        Me.INFO_DATE.ContentStyle = BCCAS.Data.GridViewTextBoxColumn.StyleFormat.[Date]
         Me.INFO_DATE.DataPropertyName = "INFO_DATE"
         DataGridViewCellStyle80.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle80.Format = "dd.MM.yyyy"
@@ -554,7 +554,7 @@ Partial Class FrmUK_Contract
         '
         Me.GridViewTextBoxColumn14.ContentAligment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         Me.GridViewTextBoxColumn14.ContentSpaceChar = Global.Microsoft.VisualBasic.ChrW(0)
-        Me.GridViewTextBoxColumn14.ContentStyle = SOLTENOR.Data.GridViewTextBoxColumn.StyleFormat.[Date]
+        Me.GridViewTextBoxColumn14.ContentStyle = BCCAS.Data.GridViewTextBoxColumn.StyleFormat.[Date]
         Me.GridViewTextBoxColumn14.DataPropertyName = "DATE_F"
         DataGridViewCellStyle82.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle82.Format = "dd.MM.yyyy"
@@ -865,7 +865,7 @@ Partial Class FrmUK_Contract
         Me.D_PS_MOD.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.None
         Me.D_PS_MOD.ContentAligment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         Me.D_PS_MOD.ContentSpaceChar = Global.Microsoft.VisualBasic.ChrW(0)
-        Me.D_PS_MOD.ContentStyle = SOLTENOR.Data.GridViewTextBoxColumn.StyleFormat.[Date]
+        Me.D_PS_MOD.ContentStyle = BCCAS.Data.GridViewTextBoxColumn.StyleFormat.[Date]
         Me.D_PS_MOD.DataPropertyName = "D_PS_MOD"
         DataGridViewCellStyle90.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle90.Format = "dd.MM.yyyy"

@@ -56,19 +56,19 @@ Partial Public Class FrmUVED_ALL_RUB
     Friend WithEvents chkMore6M As System.Windows.Forms.CheckBox
     Friend WithEvents rbtnPDF As System.Windows.Forms.RadioButton
     Friend WithEvents rbtnDOC As System.Windows.Forms.RadioButton
-    Friend WithEvents GridDoc As SOLTENOR.Data.GridView
-    Friend WithEvents BANK_ID As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents RESIDENT_ID As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents NAMER As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents NAMER_S As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents TELEX As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents INN As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents KPP As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents POST_ADRESS As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents SERVICE_OFFICE As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents OPL_COUNT As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents DATE_MAKE As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents E_MAIL As SOLTENOR.Data.GridViewTextBoxColumn
+    Friend WithEvents GridDoc As BCCAS.Data.GridView
+    Friend WithEvents BANK_ID As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents RESIDENT_ID As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents NAMER As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents NAMER_S As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents TELEX As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents INN As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents KPP As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents POST_ADRESS As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents SERVICE_OFFICE As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents OPL_COUNT As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents DATE_MAKE As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents E_MAIL As BCCAS.Data.GridViewTextBoxColumn
 
     Dim NameReport As String = ""
 

@@ -1,6 +1,6 @@
-Imports SOLTENOR.CalculationClass
-Imports SOLTENOR.CalculationClass.clsClassYears
-Imports SOLTENOR.CLS_REPORTS
+Imports BCCAS.CalculationClass
+Imports BCCAS.CalculationClass.clsClassYears
+Imports BCCAS.CLS_REPORTS
 
 Public Class FrmUVED_TunerRekvResident
 

@@ -64,57 +64,57 @@ Partial Class FrmVK_INFORMER
         Me.btnCheckUpdate = New System.Windows.Forms.Button
         Me.lbD_DETECTION = New System.Windows.Forms.Label
         Me.picWait = New System.Windows.Forms.PictureBox
-        Me.gridVK_INFORM_MAIN = New SOLTENOR.Data.GridView
+        Me.gridVK_INFORM_MAIN = New BCCAS.Data.GridView
         Me.btnGoToDoc = New System.Windows.Forms.Button
         Me.btnOpenInExcel = New System.Windows.Forms.Button
         Me.ttVK_INFORMER = New System.Windows.Forms.ToolTip(Me.components)
         Me.lbErr_Name = New System.Windows.Forms.Label
-        Me.gridVK_INFORM = New SOLTENOR.Data.GridView
+        Me.gridVK_INFORM = New BCCAS.Data.GridView
         Me.cntMnuVK_Informer = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.MnuSetStatus = New System.Windows.Forms.ToolStripMenuItem
         Me.chkStatus = New System.Windows.Forms.CheckBox
-        Me.MAIN_MSG_TYPE = New SOLTENOR.Data.GridViewTextBoxColumn
-        Me.MAIN_MSG_TYPE_NAME = New SOLTENOR.Data.GridViewTextBoxColumn
-        Me.MAIN_DESCRIPTION = New SOLTENOR.Data.GridViewTextBoxColumn
-        Me.MAIN_DOC_TYPE = New SOLTENOR.Data.GridViewTextBoxColumn
-        Me.MAIN_DOC_TYPE_NAME = New SOLTENOR.Data.GridViewTextBoxColumn
-        Me.MESSAGES_COUNT = New SOLTENOR.Data.GridViewTextBoxColumn
-        Me.INF_ID = New SOLTENOR.Data.GridViewTextBoxColumn
-        Me.RESIDENT_ID = New SOLTENOR.Data.GridViewTextBoxColumn
-        Me.PS_ID = New SOLTENOR.Data.GridViewTextBoxColumn
-        Me.DOG_ID = New SOLTENOR.Data.GridViewTextBoxColumn
-        Me.DOG_NPP = New SOLTENOR.Data.GridViewTextBoxColumn
-        Me.PD_ID = New SOLTENOR.Data.GridViewTextBoxColumn
-        Me.OPL_ID = New SOLTENOR.Data.GridViewTextBoxColumn
-        Me.D_DETECTION = New SOLTENOR.Data.GridViewTextBoxColumn
-        Me.NAMER = New SOLTENOR.Data.GridViewTextBoxColumn
-        Me.INN = New SOLTENOR.Data.GridViewTextBoxColumn
-        Me.OGRN = New SOLTENOR.Data.GridViewTextBoxColumn
-        Me.MSG_TYPE = New SOLTENOR.Data.GridViewTextBoxColumn
-        Me.MSG_TYPE_NAME = New SOLTENOR.Data.GridViewTextBoxColumn
-        Me.DESCRIPTION = New SOLTENOR.Data.GridViewTextBoxColumn
-        Me.DOC_TYPE = New SOLTENOR.Data.GridViewTextBoxColumn
-        Me.DOC_TYPE_NAME = New SOLTENOR.Data.GridViewTextBoxColumn
-        Me.N_PS = New SOLTENOR.Data.GridViewTextBoxColumn
-        Me.D_PS = New SOLTENOR.Data.GridViewTextBoxColumn
-        Me.N_KONTR = New SOLTENOR.Data.GridViewTextBoxColumn
-        Me.D_KONTR = New SOLTENOR.Data.GridViewTextBoxColumn
-        Me.D_END = New SOLTENOR.Data.GridViewTextBoxColumn
-        Me.KVALK = New SOLTENOR.Data.GridViewTextBoxColumn
-        Me.KODD = New SOLTENOR.Data.GridViewTextBoxColumn
-        Me.N_GTD = New SOLTENOR.Data.GridViewTextBoxColumn
-        Me.D_DOC = New SOLTENOR.Data.GridViewTextBoxColumn
-        Me.PD_VALP = New SOLTENOR.Data.GridViewTextBoxColumn
-        Me.PD_SUMP = New SOLTENOR.Data.GridViewTextBoxColumn
-        Me.KODOP = New SOLTENOR.Data.GridViewTextBoxColumn
-        Me.D_REFER = New SOLTENOR.Data.GridViewTextBoxColumn
-        Me.OPL_VALP = New SOLTENOR.Data.GridViewTextBoxColumn
-        Me.OPL_SUMP = New SOLTENOR.Data.GridViewTextBoxColumn
-        Me.VID_KONTR = New SOLTENOR.Data.GridViewTextBoxColumn
-        Me.KONTR_SROK = New SOLTENOR.Data.GridViewTextBoxColumn
-        Me.PRIM = New SOLTENOR.Data.GridViewTextBoxColumn
-        Me.PR_CLOSE = New SOLTENOR.Data.GridViewTextBoxColumn
-        Me.STATUS = New SOLTENOR.Data.GridViewDisableCheckBoxColumn
+        Me.MAIN_MSG_TYPE = New BCCAS.Data.GridViewTextBoxColumn
+        Me.MAIN_MSG_TYPE_NAME = New BCCAS.Data.GridViewTextBoxColumn
+        Me.MAIN_DESCRIPTION = New BCCAS.Data.GridViewTextBoxColumn
+        Me.MAIN_DOC_TYPE = New BCCAS.Data.GridViewTextBoxColumn
+        Me.MAIN_DOC_TYPE_NAME = New BCCAS.Data.GridViewTextBoxColumn
+        Me.MESSAGES_COUNT = New BCCAS.Data.GridViewTextBoxColumn
+        Me.INF_ID = New BCCAS.Data.GridViewTextBoxColumn
+        Me.RESIDENT_ID = New BCCAS.Data.GridViewTextBoxColumn
+        Me.PS_ID = New BCCAS.Data.GridViewTextBoxColumn
+        Me.DOG_ID = New BCCAS.Data.GridViewTextBoxColumn
+        Me.DOG_NPP = New BCCAS.Data.GridViewTextBoxColumn
+        Me.PD_ID = New BCCAS.Data.GridViewTextBoxColumn
+        Me.OPL_ID = New BCCAS.Data.GridViewTextBoxColumn
+        Me.D_DETECTION = New BCCAS.Data.GridViewTextBoxColumn
+        Me.NAMER = New BCCAS.Data.GridViewTextBoxColumn
+        Me.INN = New BCCAS.Data.GridViewTextBoxColumn
+        Me.OGRN = New BCCAS.Data.GridViewTextBoxColumn
+        Me.MSG_TYPE = New BCCAS.Data.GridViewTextBoxColumn
+        Me.MSG_TYPE_NAME = New BCCAS.Data.GridViewTextBoxColumn
+        Me.DESCRIPTION = New BCCAS.Data.GridViewTextBoxColumn
+        Me.DOC_TYPE = New BCCAS.Data.GridViewTextBoxColumn
+        Me.DOC_TYPE_NAME = New BCCAS.Data.GridViewTextBoxColumn
+        Me.N_PS = New BCCAS.Data.GridViewTextBoxColumn
+        Me.D_PS = New BCCAS.Data.GridViewTextBoxColumn
+        Me.N_KONTR = New BCCAS.Data.GridViewTextBoxColumn
+        Me.D_KONTR = New BCCAS.Data.GridViewTextBoxColumn
+        Me.D_END = New BCCAS.Data.GridViewTextBoxColumn
+        Me.KVALK = New BCCAS.Data.GridViewTextBoxColumn
+        Me.KODD = New BCCAS.Data.GridViewTextBoxColumn
+        Me.N_GTD = New BCCAS.Data.GridViewTextBoxColumn
+        Me.D_DOC = New BCCAS.Data.GridViewTextBoxColumn
+        Me.PD_VALP = New BCCAS.Data.GridViewTextBoxColumn
+        Me.PD_SUMP = New BCCAS.Data.GridViewTextBoxColumn
+        Me.KODOP = New BCCAS.Data.GridViewTextBoxColumn
+        Me.D_REFER = New BCCAS.Data.GridViewTextBoxColumn
+        Me.OPL_VALP = New BCCAS.Data.GridViewTextBoxColumn
+        Me.OPL_SUMP = New BCCAS.Data.GridViewTextBoxColumn
+        Me.VID_KONTR = New BCCAS.Data.GridViewTextBoxColumn
+        Me.KONTR_SROK = New BCCAS.Data.GridViewTextBoxColumn
+        Me.PRIM = New BCCAS.Data.GridViewTextBoxColumn
+        Me.PR_CLOSE = New BCCAS.Data.GridViewTextBoxColumn
+        Me.STATUS = New BCCAS.Data.GridViewDisableCheckBoxColumn
         Me.gbVK_INFORMER_MAIN.SuspendLayout()
         CType(Me.picWait, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.gridVK_INFORM_MAIN, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -661,7 +661,7 @@ Partial Class FrmVK_INFORMER
         '
         Me.D_PS.ContentAligment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         Me.D_PS.ContentSpaceChar = Global.Microsoft.VisualBasic.ChrW(0)
-        Me.D_PS.ContentStyle = SOLTENOR.Data.GridViewTextBoxColumn.StyleFormat.Data
+        Me.D_PS.ContentStyle = BCCAS.Data.GridViewTextBoxColumn.StyleFormat.Data
         Me.D_PS.DataPropertyName = "D_PS"
         DataGridViewCellStyle30.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle30.Format = "dd.MM.yyyy"
@@ -687,7 +687,7 @@ Partial Class FrmVK_INFORMER
         '
         Me.D_KONTR.ContentAligment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         Me.D_KONTR.ContentSpaceChar = Global.Microsoft.VisualBasic.ChrW(0)
-        Me.D_KONTR.ContentStyle = SOLTENOR.Data.GridViewTextBoxColumn.StyleFormat.Data
+        Me.D_KONTR.ContentStyle = BCCAS.Data.GridViewTextBoxColumn.StyleFormat.Data
         Me.D_KONTR.DataPropertyName = "D_KONTR"
         DataGridViewCellStyle66.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle66.Format = "dd.MM.yyyy"
@@ -701,7 +701,7 @@ Partial Class FrmVK_INFORMER
         '
         Me.D_END.ContentAligment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         Me.D_END.ContentSpaceChar = Global.Microsoft.VisualBasic.ChrW(0)
-        Me.D_END.ContentStyle = SOLTENOR.Data.GridViewTextBoxColumn.StyleFormat.Data
+        Me.D_END.ContentStyle = BCCAS.Data.GridViewTextBoxColumn.StyleFormat.Data
         Me.D_END.DataPropertyName = "D_END"
         DataGridViewCellStyle67.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle67.Format = "dd.MM.yyyy"
@@ -751,7 +751,7 @@ Partial Class FrmVK_INFORMER
         '
         Me.D_DOC.ContentAligment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         Me.D_DOC.ContentSpaceChar = Global.Microsoft.VisualBasic.ChrW(0)
-        Me.D_DOC.ContentStyle = SOLTENOR.Data.GridViewTextBoxColumn.StyleFormat.Data
+        Me.D_DOC.ContentStyle = BCCAS.Data.GridViewTextBoxColumn.StyleFormat.Data
         Me.D_DOC.DataPropertyName = "D_DOC"
         DataGridViewCellStyle71.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle71.Format = "dd.MM.yyyy"
@@ -777,7 +777,7 @@ Partial Class FrmVK_INFORMER
         '
         Me.PD_SUMP.ContentAligment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         Me.PD_SUMP.ContentSpaceChar = Global.Microsoft.VisualBasic.ChrW(0)
-        Me.PD_SUMP.ContentStyle = SOLTENOR.Data.GridViewTextBoxColumn.StyleFormat.Money
+        Me.PD_SUMP.ContentStyle = BCCAS.Data.GridViewTextBoxColumn.StyleFormat.Money
         Me.PD_SUMP.DataPropertyName = "PD_SUMP"
         DataGridViewCellStyle73.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle73.Format = "N2"
@@ -803,7 +803,7 @@ Partial Class FrmVK_INFORMER
         '
         Me.D_REFER.ContentAligment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         Me.D_REFER.ContentSpaceChar = Global.Microsoft.VisualBasic.ChrW(0)
-        Me.D_REFER.ContentStyle = SOLTENOR.Data.GridViewTextBoxColumn.StyleFormat.Data
+        Me.D_REFER.ContentStyle = BCCAS.Data.GridViewTextBoxColumn.StyleFormat.Data
         Me.D_REFER.DataPropertyName = "D_REFER"
         DataGridViewCellStyle1.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle1.Format = "dd.MM.yyyy"
@@ -829,7 +829,7 @@ Partial Class FrmVK_INFORMER
         '
         Me.OPL_SUMP.ContentAligment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         Me.OPL_SUMP.ContentSpaceChar = Global.Microsoft.VisualBasic.ChrW(0)
-        Me.OPL_SUMP.ContentStyle = SOLTENOR.Data.GridViewTextBoxColumn.StyleFormat.Money
+        Me.OPL_SUMP.ContentStyle = BCCAS.Data.GridViewTextBoxColumn.StyleFormat.Money
         Me.OPL_SUMP.DataPropertyName = "OPL_SUMP"
         DataGridViewCellStyle31.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle31.Format = "N2"
@@ -856,7 +856,7 @@ Partial Class FrmVK_INFORMER
         '
         Me.KONTR_SROK.ContentAligment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         Me.KONTR_SROK.ContentSpaceChar = Global.Microsoft.VisualBasic.ChrW(0)
-        Me.KONTR_SROK.ContentStyle = SOLTENOR.Data.GridViewTextBoxColumn.StyleFormat.Data
+        Me.KONTR_SROK.ContentStyle = BCCAS.Data.GridViewTextBoxColumn.StyleFormat.Data
         Me.KONTR_SROK.DataPropertyName = "KONTR_SROK"
         DataGridViewCellStyle33.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle33.Format = "dd.MM.yyyy"

@@ -1,4 +1,4 @@
-Imports SOLTENOR
+Imports BCCAS
 
 Partial Class FrmXmlDoc_PsContract
 

@@ -19,7 +19,7 @@ Partial Public Class FrmXmlDoc_PsLoad
     ' One command object serves the header procedure and every child procedure. Its text and
     ' parameters are replaced before each call. Its connection is opened once and closed in
     ' Finally.
-    Dim cmd = SOLTENOR.Current.Sql.NewSqlCommand("", CommandType.StoredProcedure)
+    Dim cmd = BCCAS.Current.Sql.NewSqlCommand("", CommandType.StoredProcedure)
     ' This one return-value parameter is shared by every call. Parameters.Clear detaches it from
     ' the collection, which is what lets each loop add the same object again. A SqlParameter
     ' cannot sit in two collections at once.
@@ -780,7 +780,7 @@ Partial Public Class FrmXmlDoc_PsLoad
       ' With showError False, the text goes only into msgError, prefixed with the same summary as
       ' the dialog. msgError is left untouched on success.
       If showError Then
-        SOLTENOR.Message.Error("Не удалось выполнить предварительную загрузку ВБК по кредитному договору.", ex, Text)
+        BCCAS.Message.Error("Не удалось выполнить предварительную загрузку ВБК по кредитному договору.", ex, Text)
       Else
         msgError = "Не удалось выполнить предварительную загрузку ВБК по кредитному договору. " + ex.Message
       End If

@@ -29,7 +29,7 @@ Partial Class FrmXmlDoc_PsLoad
     Friend WithEvents txtResidentDesc As Label
     Friend WithEvents txtN_PS As Label
     Friend WithEvents txtD_PS As Label
-    Friend WithEvents tableVBK As SOLTENOR.Data.GridView
+    Friend WithEvents tableVBK As BCCAS.Data.GridView
     Friend WithEvents cbRemoveAlreadyInDB As CheckBox
     Friend WithEvents fileDialog As OpenFileDialog
     Friend WithEvents menuVBK As ContextMenuStrip
@@ -62,12 +62,12 @@ Partial Class FrmXmlDoc_PsLoad
     Friend WithEvents lbN_KONTR As Label
     Friend WithEvents lbD_END As Label
     Friend WithEvents txtD_END As Label
-    Friend WithEvents FILE_PATH As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents FILE_SIZE As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents REP_TYPE As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents FILE_NAME As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents ERRORS_XSD As SOLTENOR.Data.GridViewDisableCheckBoxColumn
+    Friend WithEvents FILE_PATH As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents FILE_SIZE As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents REP_TYPE As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents FILE_NAME As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents ERRORS_XSD As BCCAS.Data.GridViewDisableCheckBoxColumn
     Friend WithEvents BANK_NAME As DataGridViewTextBoxColumn
-    Friend WithEvents UNK As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents UNK_DATE As SOLTENOR.Data.GridViewTextBoxColumn
+    Friend WithEvents UNK As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents UNK_DATE As BCCAS.Data.GridViewTextBoxColumn
 End Class

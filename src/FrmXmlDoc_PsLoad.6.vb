@@ -1,5 +1,5 @@
-Imports SOLTENOR
-Imports SOLTENOR.Security
+Imports BCCAS
+Imports BCCAS.Security
 Imports System.Security.Cryptography
 Imports ClosedXML.Excel
 Imports System.Data.SqlClient
@@ -25,7 +25,7 @@ Partial Public Class FrmXmlDoc_PsLoad
         cmd.Parameters.AddWithValue("@BANK_ID", Current.Bank.ID)
         cmd.Parameters.AddWithValue("@XML_VBK_ID", XML_VBK_ID)
         cmd.Parameters.Add("@CHECK_ERROR", SqlDbType.VarChar, 1000).Direction = ParameterDirection.Output
-        Dim result As ExecuteInfo = SOLTENOR.Security.Sql.ExecuteCommand(cmd)
+        Dim result As ExecuteInfo = BCCAS.Security.Sql.ExecuteCommand(cmd)
         If result.Status = ExecuteCommandStatus.Success Then
             If result.ReturnValue = 0 Then
                 errorMsg = ""

@@ -1,8 +1,8 @@
 Imports System.Data.SqlClient
 Imports System.Xml.Linq
 
-Imports SOLTENOR
-Imports SOLTENOR.Data.XSD
+Imports BCCAS
+Imports BCCAS.Data.XSD
 Imports ClosedXML.Excel
 
 Partial Public Class FrmXmlDoc_PsLoad
@@ -49,7 +49,7 @@ Partial Public Class FrmXmlDoc_PsLoad
         cmd.Parameters.Add("@ERROR_MSG", SqlDbType.NVarChar, 4000).Direction = ParameterDirection.Output
 
         Cursor.Current = Cursors.WaitCursor
-        Dim secinfo As SOLTENOR.Security.ExecuteInfo = SOLTENOR.Security.Sql.ExecuteCommand(cmd)
+        Dim secinfo As BCCAS.Security.ExecuteInfo = BCCAS.Security.Sql.ExecuteCommand(cmd)
         Cursor.Current = Cursors.Default
 
         ' Status checks the call itself. The output parameters are read only after it is 0.

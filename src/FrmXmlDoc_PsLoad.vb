@@ -3,7 +3,7 @@ Option Explicit On
 Imports System.ComponentModel
 Imports System.Web.UI
 Imports System.Xml.Schema
-Imports SOLTENOR.Data
+Imports BCCAS.Data
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class FrmXmlDoc_PsLoad
@@ -14,14 +14,14 @@ Partial Public Class FrmXmlDoc_PsLoad
 
     Friend WithEvents RESIDENT_NAME As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents NONRESIDENT_NAME As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents ACCEPT_BANK As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents ACCEPT_DATE As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents CLOSE_DATE As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents CLOSE_OSN As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents ALREADY_LOAD As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents ALL_ERRORS As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents XSD_ERRORS As SOLTENOR.Data.GridViewTextBoxColumn
-    Friend WithEvents XDOC As SOLTENOR.Data.GridViewTextBoxColumn
+    Friend WithEvents ACCEPT_BANK As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents ACCEPT_DATE As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents CLOSE_DATE As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents CLOSE_OSN As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents ALREADY_LOAD As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents ALL_ERRORS As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents XSD_ERRORS As BCCAS.Data.GridViewTextBoxColumn
+    Friend WithEvents XDOC As BCCAS.Data.GridViewTextBoxColumn
     Friend WithEvents linkXSD As System.Windows.Forms.LinkLabel
     Friend WithEvents lbXSD As System.Windows.Forms.Label
     Friend WithEvents txtFormat As System.Windows.Forms.Label

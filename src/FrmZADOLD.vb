@@ -64,7 +64,7 @@ Public Class FrmZADOLD
         End If
 
         ' Audit users can open and view the dialog but cannot save from it.
-        If SOLTENOR.Current.User.IsAUDIT Then
+        If BCCAS.Current.User.IsAUDIT Then
             Me.BtnAdd.Enabled = False
         End If
 
@@ -76,16 +76,16 @@ Public Class FrmZADOLD
 
     Private Sub FillFields()
 
-        Dim sqlComm = SOLTENOR.Current.Sql.NewSqlCommand("dbo.PS_IZMEN_ZADOL_SELECT_BY_ID", CommandType.StoredProcedure)
+        Dim sqlComm = BCCAS.Current.Sql.NewSqlCommand("dbo.PS_IZMEN_ZADOL_SELECT_BY_ID", CommandType.StoredProcedure)
         With sqlComm.Parameters
-            .AddWithValue("@BANK_ID", SOLTENOR.Current.Bank.ID)
+            .AddWithValue("@BANK_ID", BCCAS.Current.Bank.ID)
             .AddWithValue("@RESIDENT_ID", _resident_id)
             .AddWithValue("@PS_ID", _ps_id)
             .AddWithValue("@IZM_ID", _pd_id)
         End With
-        Dim rqInfo As SOLTENOR.Security.ExecuteQueryInfo = SOLTENOR.Security.Sql.ExecuteQuery(sqlComm)
-        If rqInfo.Status <> SOLTENOR.Security.ExecuteCommandStatus.Success Then
-            SOLTENOR.Message.Error("Ошибка чтения информации из базы данных.", rqInfo.Error, Me.Text)
+        Dim rqInfo As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(sqlComm)
+        If rqInfo.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
+            BCCAS.Message.Error("Ошибка чтения информации из базы данных.", rqInfo.Error, Me.Text)
             Exit Sub
         End If
 
@@ -141,7 +141,7 @@ Public Class FrmZADOLD
                     ' Currency and note go in as parameters. Ids, date and sum are numbers or text
                     ' from the Common formatters. An empty note is sent as the literal NULL, and
                     ' @PRIM_VALUE is then unused.
-                    SRV_String = "EXECUTE PS_IZMEN_ZADOL_INSERT @BANK_ID       = " + SOLTENOR.Current.Bank.ID.ToString() + _
+                    SRV_String = "EXECUTE PS_IZMEN_ZADOL_INSERT @BANK_ID       = " + BCCAS.Current.Bank.ID.ToString() + _
                                                              ", @RESIDENT_ID   = " + _resident_id.ToString() + _
                                                              ", @PS_ID         = " + _ps_id.ToString() + _
                                                              ", @D_IZM         = " + Common.FormatDateForSQL(Me.tbD_IZM.Text.Trim()) + _
@@ -149,7 +149,7 @@ Public Class FrmZADOLD
                                                              ",  @VALK          = @VALK_VALUE" + _
                                                              ",  @SUMK          = " + Common.FormatSumForSQL(Me.tbSUMK.Text.Trim()) + _
                                                              ", @PRIM          = " + IIf(Me.tbPRIM.Text.Trim.Length = 0, "NULL", "@PRIM_VALUE") + "," + _
-                                                           " @UID		     = " + SOLTENOR.Current.User.UID.ToString() + "," + _
+                                                           " @UID		     = " + BCCAS.Current.User.UID.ToString() + "," + _
                                                            " @RC            = 0," + _
                                                            " @IZM_ID        = 0"
                     DT_SRV = New SqlDataAdapter(SRV_String, Common.gConString)
@@ -196,7 +196,7 @@ Public Class FrmZADOLD
 
                 Try
                     Dim SRV_String As String
-                    SRV_String = "EXECUTE PS_IZMEN_ZADOL_UPDATE @BANK_ID       = " + SOLTENOR.Current.Bank.ID.ToString() + _
+                    SRV_String = "EXECUTE PS_IZMEN_ZADOL_UPDATE @BANK_ID       = " + BCCAS.Current.Bank.ID.ToString() + _
                                                               ", @RESIDENT_ID   = " + _resident_id.ToString() + _
                                                               ", @PS_ID         = " + _ps_id.ToString() + _
                                                               ", @IZM_ID        = " + _pd_id.ToString() + _
@@ -205,7 +205,7 @@ Public Class FrmZADOLD
                                                               ",  @SUMK          = " + Common.FormatSumForSQL(Me.tbSUMK.Text.Trim()) + _
                                                               ", @VALK          = @VALK_VALUE" + _
                                                               ",  @PRIM          = " + IIf(Me.tbPRIM.Text.Trim.Length = 0, "NULL", "@PRIM_VALUE") + "," + _
-                                                            " @UID		     = " + SOLTENOR.Current.User.UID.ToString() + "," + _
+                                                            " @UID		     = " + BCCAS.Current.User.UID.ToString() + "," + _
                                                             " @RC            = 0"
                     DT_SRV = New SqlDataAdapter(SRV_String, Common.gConString)
                     DT_SRV.SelectCommand.Parameters.AddWithValue("@VALK_VALUE", Trim(Me.cmbVALK.Text))
@@ -566,7 +566,7 @@ Public Class FrmZADOLD
         Dim SRV_String As String
 
         Try
-            SRV_String = "EXECUTE PS_CALC_SUM_ZADOL  @BANK_ID     = " + SOLTENOR.Current.Bank.ID.ToString() + _
+            SRV_String = "EXECUTE PS_CALC_SUM_ZADOL  @BANK_ID     = " + BCCAS.Current.Bank.ID.ToString() + _
                                                    ", @RESIDENT_ID = " + _resident_id.ToString() + _
                                                    ", @PS_ID       = " + _ps_id.ToString() + _
                                                    ", @VALK        = @VALK_VALUE" + _
@@ -602,11 +602,11 @@ Public Class FrmZADOLD
 
         Try
             Dim SRV_String As String
-            SRV_String = "EXECUTE PS_IZMEN_ZADOL_DELETE  @BANK_ID     = " + SOLTENOR.Current.Bank.ID.ToString() + _
+            SRV_String = "EXECUTE PS_IZMEN_ZADOL_DELETE  @BANK_ID     = " + BCCAS.Current.Bank.ID.ToString() + _
                                                       ", @RESIDENT_ID = " + _resident_id.ToString() + _
                                                       ", @PS_ID       = " + _ps_id.ToString() + _
                                                       ", @IZM_ID      = " + _pd_id.ToString() + _
-                                                      ", @UID		     = " + SOLTENOR.Current.User.UID.ToString() + _
+                                                      ", @UID		     = " + BCCAS.Current.User.UID.ToString() + _
                                                       ", @RC          = 0"
             Dim DT_SRV As New SqlDataAdapter(SRV_String, Common.gConString)
             DT_SRV.SelectCommand.CommandTimeout = Common.gCommandTimeout

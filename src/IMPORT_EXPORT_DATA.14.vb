@@ -33,7 +33,7 @@ Partial Module IMPORT_EXPORT_DATA
 
             sqlComm.Parameters.Add(New System.Data.SqlClient.SqlParameter("@TYPE_BY_MASK", CInt(sType)))
             sqlComm.Parameters.Add(New System.Data.SqlClient.SqlParameter("@TYPE_UPDATE", XMLLoadTunerDefSchet))
-            sqlComm.Parameters.Add(New System.Data.SqlClient.SqlParameter("@UID", SOLTENOR.Current.User.UID))
+            sqlComm.Parameters.Add(New System.Data.SqlClient.SqlParameter("@UID", BCCAS.Current.User.UID))
 
             ' Every load row tagged for this table becomes a procedure parameter named "@" plus
             ' its column name, so column names must match the parameter names of SCHET_UPDATE.
@@ -92,7 +92,7 @@ Partial Module IMPORT_EXPORT_DATA
             sqlComm.Parameters.Add(New System.Data.SqlClient.SqlParameter("@BANK_ID", gBANK_ID))
             sqlComm.Parameters.Add(New System.Data.SqlClient.SqlParameter("@RESIDENT_ID", intRESIDENT_ID))
 
-            sqlComm.Parameters.Add(New System.Data.SqlClient.SqlParameter("@UID", SOLTENOR.Current.User.UID))
+            sqlComm.Parameters.Add(New System.Data.SqlClient.SqlParameter("@UID", BCCAS.Current.User.UID))
 
             For i = 0 To arLoad_OPLATA.Length - 1
                 If arLoad_OPLATA(i).NameTable = "ZARUBEZH_SCHET" Then
@@ -103,11 +103,11 @@ Partial Module IMPORT_EXPORT_DATA
             sqlComm.Parameters.Add(New System.Data.SqlClient.SqlParameter("@ERROR_MSG", System.Data.SqlDbType.VarChar, 1000, System.Data.ParameterDirection.Output, False, CType(10, Byte), CType(0, Byte), "", System.Data.DataRowVersion.Current, Nothing))
 
 
-            Dim d As SOLTENOR.Security.ExecuteInfo
-            d = SOLTENOR.Security.Sql.ExecuteCommand(sqlComm)
+            Dim d As BCCAS.Security.ExecuteInfo
+            d = BCCAS.Security.Sql.ExecuteCommand(sqlComm)
             ' There are two failure paths. If the procedure ran but returned a nonzero code, its
             ' own @ERROR_MSG is reported. If it could not run at all, d.Error is reported instead.
-            If d.Status = SOLTENOR.Security.ExecuteCommandStatus.SuccessAndReturnSuccess Then
+            If d.Status = BCCAS.Security.ExecuteCommandStatus.SuccessAndReturnSuccess Then
                 If d.ReturnValue <> 0 Then
                     WriteTab(sw)
                     WriteRow(sw, "Произошла ошибка при выполнении хранимой процедуры добавления информации о заграничном счёте Клиента." & sqlComm.Parameters("@ERROR_MSG").Value.ToString & " Загрузка Счёта прервана.")
@@ -149,7 +149,7 @@ Partial Module IMPORT_EXPORT_DATA
             sqlComm.Parameters.Add(New System.Data.SqlClient.SqlParameter("@SCHET_ID", intSCHET_ID))
 
             sqlComm.Parameters.Add(New System.Data.SqlClient.SqlParameter("@TYPE_UPDATE", XMLLoadTunerDefSchet))
-            sqlComm.Parameters.Add(New System.Data.SqlClient.SqlParameter("@UID", SOLTENOR.Current.User.UID))
+            sqlComm.Parameters.Add(New System.Data.SqlClient.SqlParameter("@UID", BCCAS.Current.User.UID))
 
             For i = 0 To arLoad_OPLATA.Length - 1
                 If arLoad_OPLATA(i).NameTable = "ZARUBEZH_SCHET" Then
@@ -159,9 +159,9 @@ Partial Module IMPORT_EXPORT_DATA
             sqlComm.Parameters.Add(New System.Data.SqlClient.SqlParameter("@ERROR_MSG", System.Data.SqlDbType.VarChar, 1000, System.Data.ParameterDirection.Output, False, CType(10, Byte), CType(0, Byte), "", System.Data.DataRowVersion.Current, Nothing))
 
 
-            Dim d As SOLTENOR.Security.ExecuteInfo
-            d = SOLTENOR.Security.Sql.ExecuteCommand(sqlComm)
-            If d.Status = SOLTENOR.Security.ExecuteCommandStatus.SuccessAndReturnSuccess Then
+            Dim d As BCCAS.Security.ExecuteInfo
+            d = BCCAS.Security.Sql.ExecuteCommand(sqlComm)
+            If d.Status = BCCAS.Security.ExecuteCommandStatus.SuccessAndReturnSuccess Then
                 If d.ReturnValue <> 0 Then
                     WriteTab(sw)
                     WriteRow(sw, "Произошла ошибка при выполнении хранимой процедуры обновления информации о заграничном счёте Клиента." & sqlComm.Parameters("@ERROR_MSG").Value.ToString & " Загрузка Счёта прервана.")
@@ -200,7 +200,7 @@ Partial Module IMPORT_EXPORT_DATA
 
             ' This routine itself sets @PRIM to NULL.
             sqlComm.Parameters.Add(New System.Data.SqlClient.SqlParameter("@PRIM", DBNull.Value))
-            sqlComm.Parameters.Add(New System.Data.SqlClient.SqlParameter("@UID", SOLTENOR.Current.User.UID))
+            sqlComm.Parameters.Add(New System.Data.SqlClient.SqlParameter("@UID", BCCAS.Current.User.UID))
 
             For i = 0 To arLoad_OPLATA.Length - 1
                 If arLoad_OPLATA(i).NameTable = "THIRD_PARTY" Then
@@ -210,12 +210,12 @@ Partial Module IMPORT_EXPORT_DATA
             sqlComm.Parameters.Add(New System.Data.SqlClient.SqlParameter("@THIRD_PARTY_ID", System.Data.SqlDbType.Int, 4, System.Data.ParameterDirection.Output, False, CType(10, Byte), CType(0, Byte), "", System.Data.DataRowVersion.Current, Nothing))
 
 
-            Dim e As SOLTENOR.Security.ExecuteInfo
-            e = SOLTENOR.Security.Sql.ExecuteCommand(sqlComm)
-            If e.Status <> SOLTENOR.Security.ExecuteCommandStatus.SuccessAndReturnSuccess Then
+            Dim e As BCCAS.Security.ExecuteInfo
+            e = BCCAS.Security.Sql.ExecuteCommand(sqlComm)
+            If e.Status <> BCCAS.Security.ExecuteCommandStatus.SuccessAndReturnSuccess Then
                 ' A connection failure gets its own report text, kept apart from errors raised
                 ' while the query runs.
-                If e.Status = SOLTENOR.Security.ExecuteCommandStatus.ConnectError Then
+                If e.Status = BCCAS.Security.ExecuteCommandStatus.ConnectError Then
                     WriteTab(sw)
                     WriteRow(sw, "Не удалось соединиться с базой данных Валютного контроля. " & e.Error.ToString & " Загрузка прервана.")
                 Else
@@ -403,11 +403,11 @@ Partial Module IMPORT_EXPORT_DATA
             UNAUTORIZATE = ""
             Dim StrSql As String = "dbo." & sProc
             Dim sqlComm As System.Data.SqlClient.SqlCommand
-            sqlComm = SOLTENOR.Current.Sql.NewSqlCommand(StrSql, CommandType.StoredProcedure)
+            sqlComm = BCCAS.Current.Sql.NewSqlCommand(StrSql, CommandType.StoredProcedure)
 
             sqlComm.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
             sqlComm.Parameters.AddWithValue("@RESIDENT_ID", intRESIDENT_ID)
-            sqlComm.Parameters.AddWithValue("@UID", SOLTENOR.Current.User.UID)
+            sqlComm.Parameters.AddWithValue("@UID", BCCAS.Current.User.UID)
             sqlComm.Parameters.AddWithValue(sNameID1, intID1)
             ' A negative intID2, such as -1, means the procedure takes only one id, and the second
             ' parameter is left out.
@@ -415,9 +415,9 @@ Partial Module IMPORT_EXPORT_DATA
                 sqlComm.Parameters.AddWithValue(sNameID2, intID2)
             End If
 
-            Dim d As SOLTENOR.Security.ExecuteInfo
-            d = SOLTENOR.Security.Sql.ExecuteCommand(sqlComm)
-            If d.Status <> SOLTENOR.Security.ExecuteCommandStatus.SuccessAndReturnSuccess Then
+            Dim d As BCCAS.Security.ExecuteInfo
+            d = BCCAS.Security.Sql.ExecuteCommand(sqlComm)
+            If d.Status <> BCCAS.Security.ExecuteCommandStatus.SuccessAndReturnSuccess Then
                 UNAUTORIZATE = "Ошибка при отмене авторизации."
                 Exit Function
             Else

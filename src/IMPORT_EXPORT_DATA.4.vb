@@ -2,9 +2,9 @@ Imports CrystalDecisions.CrystalReports.Engine
 Imports CrystalDecisions.Shared
 Imports System.Data.SqlClient
 Imports ClosedXML.Excel
-Imports SOLTENOR
-Imports SOLTENOR.COMMAND_SQL
-Imports SOLTENOR.classDataBase
+Imports BCCAS
+Imports BCCAS.COMMAND_SQL
+Imports BCCAS.classDataBase
 
 Partial Module IMPORT_EXPORT_DATA
 

@@ -1,7 +1,7 @@
-Imports SOLTENOR.Net
-Imports SOLTENOR.Structs
+Imports BCCAS.Net
+Imports BCCAS.Structs
 Imports VK.Classes
-Imports SOLTENOR
+Imports BCCAS
 
 Partial Module TSGrids
 

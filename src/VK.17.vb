@@ -1,8 +1,8 @@
 Imports ClosedXML.Excel
 Imports System.IO
 Imports constant = ELSANOR.Constants
-Imports SOLTENOR
-Imports SOLTENOR.SharedClass
+Imports BCCAS
+Imports BCCAS.SharedClass
 Imports System.Math
 
 Partial Module VK

@@ -2,12 +2,12 @@
 
 Imports System.Text
 
-Imports SOLTENOR
-Imports Constants = SOLTENOR.Constants
-Imports Message = SOLTENOR.Message
+Imports BCCAS
+Imports Constants = BCCAS.Constants
+Imports Message = BCCAS.Message
 
-Imports SOLTENOR.BankVBK
-Imports SOLTENOR.SprF020
+Imports BCCAS.BankVBK
+Imports BCCAS.SprF020
 
 #End Region
 

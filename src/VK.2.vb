@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
 Imports System.Windows.Forms
-Imports SOLTENOR
+Imports BCCAS
 Imports System.Linq
 
 Partial Module VK

@@ -1,5 +1,5 @@
 Imports System.Net.Mail
-Imports SOLTENOR
+Imports BCCAS
 Imports ClosedXML.Excel
 Imports System.Windows.Forms
 

@@ -3,7 +3,7 @@ Imports System.Text
 Imports System.Xml
 Imports System.Xml.Schema
 Imports System.Xml.Linq
-Imports SOLTENOR
+Imports BCCAS
 Imports ClosedXML.Excel
 Imports CrystalDecisions.CrystalReports.Engine
 Imports CrystalDecisions.ReportSource

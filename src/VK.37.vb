@@ -2,7 +2,7 @@ Option Strict Off
 Option Explicit On
 
 Imports ELSANOR.Common
-Imports SOLTENOR.Data
+Imports BCCAS.Data
 Imports ELSANOR.Data
 Imports System.Data.SqlClient
 Imports System.Data.SqlTypes

@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
-Imports SOLTENOR
-Imports SOLTENOR.Security
+Imports BCCAS
+Imports BCCAS.Security
 
 Partial Module VK
 
@@ -11,7 +11,7 @@ Partial Module VK
     Public Sub Read_DIRECTION2(ByRef cmbDirection As ComboBox, Optional ByVal selectDirectionID As Integer = 0)
         Dim esr = Sql.ExecuteQuery(Current.Sql.NewSqlCommand("dbo.VID_OPLATA_DIRECTION_SELECT", CommandType.StoredProcedure))
         If (esr.Status <> ExecuteCommandStatus.Ok) Then
-            SOLTENOR.Message.Error("Ошибка чтения списка направлений платежа.", esr.Error, "Сообщение об ошибке")
+            BCCAS.Message.Error("Ошибка чтения списка направлений платежа.", esr.Error, "Сообщение об ошибке")
             Return
         End If
 

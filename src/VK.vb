@@ -1,5 +1,5 @@
 Imports System.Data.SqlClient
-Imports SOLTENOR
+Imports BCCAS
 Imports CrystalDecisions.CrystalReports.Engine
 Imports System.Collections.Generic
 

@@ -308,7 +308,7 @@ Public Class FrmStreamPrintGRAFIC_FILES
         Dim NameDoc As String = ""
 
         If Not Me.ChkPrintToPrinter.Checked And Not Me.ChkPrintToFile.Checked Then
-            SOLTENOR.Message.Information("Выберите способ печати.", Me.Text)
+            BCCAS.Message.Information("Выберите способ печати.", Me.Text)
             ChkPrintToPrinter.Focus()
             Exit Sub
         End If
@@ -349,7 +349,7 @@ Public Class FrmStreamPrintGRAFIC_FILES
         Next
 
         If Me.Count = 0 Or i = 0 Then
-            SOLTENOR.Message.Information("Не выбраны документы для печати.", Me.Text)
+            BCCAS.Message.Information("Не выбраны документы для печати.", Me.Text)
             Exit Sub
         End If
 
@@ -987,7 +987,7 @@ Public Class FrmStreamPrintGRAFIC_FILES
                     PathToFile = File
                     VK.ShowByViewerFromReestr(PathToFile, Me.Handle, False)
                 Else
-                    SOLTENOR.Message.Error(Msg, "")
+                    BCCAS.Message.Error(Msg, "")
                 End If
 
             Case "3" ' URL
