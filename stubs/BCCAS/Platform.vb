@@ -54,8 +54,42 @@ Namespace BCCAS
         RBD_Manager
     End Enum
 
-    ''' <summary>The programs of the platform.</summary>
+    ''' <summary>The running program as the platform names it, and the names of the platform's programs. Its members are
+    ''' shared (Current.Application is an instance of it); DoEvents, Exit and OpenForms are those of Windows Forms, so that
+    ''' "Application.X" keeps its meaning in files that import BCCAS.</summary>
     Public Class Application
+        Private Shared ReadOnly _assembly As Assembly = If(Assembly.GetEntryAssembly(), Assembly.GetExecutingAssembly())
+
+        Friend Sub New()
+        End Sub
+
+        Public Shared ReadOnly Property Code As String
+            Get
+                Return _assembly.GetName().Name
+            End Get
+        End Property
+
+        Public Shared ReadOnly Property Name As String
+            Get
+                Dim product = _assembly.GetCustomAttribute(Of AssemblyProductAttribute)()
+                If product Is Nothing OrElse String.IsNullOrEmpty(product.Product) Then Return Code
+                Return product.Product
+            End Get
+        End Property
+
+        Public Shared ReadOnly Property MainVersion As String
+            Get
+                Dim version As Version = _assembly.GetName().Version
+                Return version.Major & "." & version.Minor
+            End Get
+        End Property
+
+        Public Shared ReadOnly Property NameWithMainVersion As String
+            Get
+                Return Name & " " & MainVersion
+            End Get
+        End Property
+
         Public Shared Function GetName(type As ApplicationType) As String
             Select Case type
                 Case ApplicationType.SubordinatedInstitutions : Return "Подчинённые учреждения"
@@ -63,13 +97,35 @@ Namespace BCCAS
                 Case Else : Return "BCCAS"
             End Select
         End Function
+
+        Public Shared Sub ShowAbout()
+            MessageBox.Show(NameWithMainVersion & vbCrLf & "Версия " & _assembly.GetName().Version.ToString(), Name, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Sub
+
+        Public Shared Sub ShowContacts()
+            MessageBox.Show(NameWithMainVersion, Name, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Sub
+
+        Public Shared Sub [Exit]()
+            System.Windows.Forms.Application.Exit()
+        End Sub
+
+        Public Shared Sub DoEvents()
+            System.Windows.Forms.Application.DoEvents()
+        End Sub
+
+        Public Shared ReadOnly Property OpenForms As FormCollection
+            Get
+                Return System.Windows.Forms.Application.OpenForms
+            End Get
+        End Property
     End Class
 
     ''' <summary>Temporary files and folders of the session.</summary>
     Public Module SpecialDirectory
         Private ReadOnly Property TempRoot As String
             Get
-                Dim folder As String = Path.Combine(Path.GetTempPath(), Current.Application.Code)
+                Dim folder As String = Path.Combine(Path.GetTempPath(), Application.Code)
                 Directory.CreateDirectory(folder)
                 Return folder
             End Get
@@ -106,63 +162,104 @@ Namespace BCCAS
 
         ''' <summary>The program's ini file, beside it; both kinds are the same file here.</summary>
         Public Function GetFile(type As Type) As String
-            Return Path.Combine(StartupPath, Current.Application.Code & ".ini")
+            Return Path.Combine(StartupPath, Application.Code & ".ini")
         End Function
     End Module
 
-    ''' <summary>Writes a key into a section of one of the platform's ini files.</summary>
-    Public Module Inifile
-        Public Sub Write(section As String, key As String, value As String, Optional type As Configuration.Type = Configuration.Type.BccasIni)
+    ''' <summary>The program's ini file: keys of the section [application code], and keys of any section. Its members are
+    ''' shared (Current.Inifile is an instance of it).</summary>
+    Public Class Inifile
+        Friend Sub New()
+        End Sub
+
+        Public Shared Function Read(key As String, defaultValue As String) As String
+            Dim value As String = IniFileText.ReadValue(Configuration.GetFile(Configuration.Type.BccasIni), Application.Code, key)
+            Return If(value, defaultValue)
+        End Function
+
+        Public Shared Function ReadInt(key As String, defaultValue As Integer) As Integer
+            Dim result As Integer
+            If Integer.TryParse(Read(key, ""), result) Then Return result
+            Return defaultValue
+        End Function
+
+        Public Shared Sub Write(key As String, value As Object)
+            IniFileText.WriteValue(Configuration.GetFile(Configuration.Type.BccasIni), Application.Code, key, CStr(value))
+        End Sub
+
+        Public Shared Sub Write(section As String, key As String, value As String, Optional type As Configuration.Type = Configuration.Type.BccasIni)
             IniFileText.WriteValue(Configuration.GetFile(type), section, key, value)
+        End Sub
+    End Class
+
+    ''' <summary>Reads and writes keys of an ini file ([section] and key=value lines, UTF-8).</summary>
+    Friend Module IniFileText
+        Private ReadOnly _lock As New Object()
+
+        Friend Function ReadValue(path As String, section As String, key As String) As String
+            SyncLock _lock
+                If Not File.Exists(path) Then Return Nothing
+                Dim inSection As Boolean = False
+                For Each line As String In File.ReadAllLines(path)
+                    Dim text As String = line.Trim()
+                    If text.StartsWith("[") AndAlso text.EndsWith("]") Then
+                        inSection = String.Equals(text.Substring(1, text.Length - 2).Trim(), section, StringComparison.OrdinalIgnoreCase)
+                    ElseIf inSection Then
+                        Dim eq As Integer = text.IndexOf("="c)
+                        If eq > 0 AndAlso String.Equals(text.Substring(0, eq).Trim(), key, StringComparison.OrdinalIgnoreCase) Then
+                            Return text.Substring(eq + 1).Trim()
+                        End If
+                    End If
+                Next
+                Return Nothing
+            End SyncLock
+        End Function
+
+        Friend Sub WriteValue(path As String, section As String, key As String, value As String)
+            SyncLock _lock
+                Dim lines As New List(Of String)
+                If File.Exists(path) Then lines.AddRange(File.ReadAllLines(path))
+                Dim sectionStart As Integer = -1, sectionEnd As Integer = lines.Count
+                For i As Integer = 0 To lines.Count - 1
+                    Dim text As String = lines(i).Trim()
+                    If text.StartsWith("[") AndAlso text.EndsWith("]") Then
+                        If sectionStart >= 0 Then
+                            sectionEnd = i
+                            Exit For
+                        End If
+                        If String.Equals(text.Substring(1, text.Length - 2).Trim(), section, StringComparison.OrdinalIgnoreCase) Then sectionStart = i
+                    End If
+                Next
+                Dim entry As String = key & "=" & value
+                If sectionStart < 0 Then
+                    lines.Add("[" & section & "]")
+                    lines.Add(entry)
+                Else
+                    Dim found As Boolean = False
+                    For i As Integer = sectionStart + 1 To sectionEnd - 1
+                        Dim text As String = lines(i).Trim()
+                        Dim eq As Integer = text.IndexOf("="c)
+                        If eq > 0 AndAlso String.Equals(text.Substring(0, eq).Trim(), key, StringComparison.OrdinalIgnoreCase) Then
+                            lines(i) = entry
+                            found = True
+                            Exit For
+                        End If
+                    Next
+                    If Not found Then lines.Insert(sectionEnd, entry)
+                End If
+                Dim folder As String = System.IO.Path.GetDirectoryName(path)
+                If Not String.IsNullOrEmpty(folder) Then Directory.CreateDirectory(folder)
+                File.WriteAllLines(path, lines)
+            End SyncLock
         End Sub
     End Module
 
-    ''' <summary>The bank: its licence key kinds and options, and the branch change.</summary>
-    Public Class Bank
-        Public Enum KeyType
-            None = 0
-            Demo = 1
-            Otkaz = 2
-        End Enum
-
-        <Flags>
-        Public Enum OptionType
-            None = 0
-            UVED_RUB_VAL = 1
-            V321_Verh = 2
-        End Enum
-
-        Public Shared ReadOnly Property ID As Integer
-            Get
-                Return Current.Bank.ID
-            End Get
-        End Property
-
-        Public Shared Function GetOptionTypeName(type As OptionType) As String
-            Select Case type
-                Case OptionType.UVED_RUB_VAL : Return "Уведомления о зачислении рублей и валюты"
-                Case OptionType.V321_Verh : Return "Проверка по 321-П"
-                Case Else : Return type.ToString()
-            End Select
-        End Function
-
-        ''' <summary>Lets the user pick another bank (branch) of his; False when declined or there is no other.</summary>
-        Public Shared Function ChangeFilial() As Boolean
-            Dim banks As List(Of Integer) = Current.User.Banks.Where(Function(b) b <> Current.Bank.ID).ToList()
-            If banks.Count = 0 Then Return False
-            Dim answer As String = Interaction.InputBox("Идентификатор Банка (Филиала Банка): " & String.Join(", ", banks), Current.Application.Name, CStr(banks(0)))
-            Dim bankID As Integer
-            If Not Integer.TryParse(answer, bankID) OrElse Not banks.Contains(bankID) Then Return False
-            Current.ChangeBank(bankID)
-            Return True
-        End Function
-    End Class
 
     ''' <summary>Helpers the older modules call.</summary>
     Public Module Common
         Public ReadOnly Property gBANK_ID As Integer
             Get
-                Return Current.Bank.ID
+                Return Bank.ID
             End Get
         End Property
 
@@ -174,13 +271,13 @@ Namespace BCCAS
 
         Public ReadOnly Property gCommandTimeout As Integer
             Get
-                Return Current.Sql.Parameters.ExecuteTimeout
+                Return Security.Sql.Parameters.ExecuteTimeout
             End Get
         End Property
 
         Public ReadOnly Property gConString As System.Data.SqlClient.SqlConnection
             Get
-                Return Current.Sql.Connection
+                Return Security.Sql.Connection
             End Get
         End Property
 

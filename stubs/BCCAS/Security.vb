@@ -100,13 +100,50 @@ Namespace BCCAS.Security
         Public Property Value As Object
     End Class
 
-    Public Module Sql
+    ''' <summary>The session's database: one shared connection to the configured server, and the commands run on it.
+    ''' Its members are shared (Current.Sql is an instance of it).</summary>
+    Public NotInheritable Class Sql
 
-        Public Function NewSqlCommand(commandText As String, commandType As CommandType) As SqlCommand
-            Return Current.Sql.NewSqlCommand(commandText, commandType)
+        Friend Sub New()
+        End Sub
+
+        Public Shared ReadOnly Property Parameters As New ConnectionParameters()
+        Private Shared _connection As SqlConnection
+
+        Public Shared ReadOnly Property Connection As SqlConnection
+            Get
+                If _connection Is Nothing Then _connection = New SqlConnection(Parameters.ConnectionString)
+                Return _connection
+            End Get
+        End Property
+
+        Public Shared ReadOnly Property AuthMode As AuthenticationMode
+            Get
+                Return If(String.IsNullOrEmpty(Parameters.Login), AuthenticationMode.Windows, AuthenticationMode.SqlServer)
+            End Get
+        End Property
+
+        Public Shared ReadOnly Property ServerVersion As String
+            Get
+                Dim wasClosed As Boolean = Connection.State = ConnectionState.Closed
+                Try
+                    If wasClosed Then Connection.Open()
+                    Return Connection.ServerVersion
+                Catch ex As Exception
+                    Return ""
+                Finally
+                    If wasClosed Then Connection.Close()
+                End Try
+            End Get
+        End Property
+
+        ''' <summary>A command on the shared connection with the configured timeout.</summary>
+        Public Shared Function NewSqlCommand(commandText As String, commandType As CommandType) As SqlCommand
+            Return New SqlCommand(commandText, Connection) With {.CommandType = commandType, .CommandTimeout = Parameters.ExecuteTimeout}
         End Function
 
-        Public Function ExecuteQuery(command As SqlCommand) As ExecuteQueryInfo
+        ''' <summary>Runs the command and keeps every result set.</summary>
+        Public Shared Function ExecuteQuery(command As SqlCommand) As ExecuteQueryInfo
             Dim info As New ExecuteQueryInfo()
             Run(command, info, Sub()
                                    Using adapter As New SqlDataAdapter(command)
@@ -117,13 +154,14 @@ Namespace BCCAS.Security
             Return info
         End Function
 
-        Public Function ExecuteCommand(command As SqlCommand) As ExecuteInfo
+        Public Shared Function ExecuteCommand(command As SqlCommand) As ExecuteInfo
             Dim info As New ExecuteInfo()
             Run(command, info, Sub() command.ExecuteNonQuery())
             Return info
         End Function
 
-        Public Function ExecuteFunction(command As SqlCommand, returnType As SqlDbType) As ExecuteFunctionInfo
+        ''' <summary>Runs a scalar function; its value comes back of the type given.</summary>
+        Public Shared Function ExecuteFunction(command As SqlCommand, returnType As SqlDbType) As ExecuteFunctionInfo
             Dim info As New ExecuteFunctionInfo()
             Dim result As New SqlParameter("@RETURN_VALUE", returnType) With {.Direction = ParameterDirection.ReturnValue}
             command.Parameters.Add(result)
@@ -140,7 +178,7 @@ Namespace BCCAS.Security
             Return info
         End Function
 
-        Public Function ExecuteScalar(command As SqlCommand) As ExecuteScalarInfo
+        Public Shared Function ExecuteScalar(command As SqlCommand) As ExecuteScalarInfo
             Dim info As New ExecuteScalarInfo()
             Try
                 Open(command, Sub() info.Value = command.ExecuteScalar())
@@ -154,7 +192,7 @@ Namespace BCCAS.Security
         End Function
 
         ''' <summary>Runs the command with a RETURN value parameter of its own unless the caller added one.</summary>
-        Private Sub Run(command As SqlCommand, info As ExecuteInfo, action As System.Action)
+        Private Shared Sub Run(command As SqlCommand, info As ExecuteInfo, action As System.Action)
             Dim result As SqlParameter = command.Parameters.Cast(Of SqlParameter)().FirstOrDefault(Function(p) p.Direction = ParameterDirection.ReturnValue)
             Dim added As Boolean = result Is Nothing AndAlso command.CommandType = CommandType.StoredProcedure
             If added Then
@@ -174,8 +212,8 @@ Namespace BCCAS.Security
         End Sub
 
         ''' <summary>Opens the command's connection for the call when it is closed, and closes it again after.</summary>
-        Private Sub Open(command As SqlCommand, action As System.Action)
-            If command.Connection Is Nothing Then command.Connection = Current.Sql.Connection
+        Private Shared Sub Open(command As SqlCommand, action As System.Action)
+            If command.Connection Is Nothing Then command.Connection = Connection
             Dim wasClosed As Boolean = command.Connection.State = ConnectionState.Closed
             If wasClosed Then
                 Try
@@ -191,7 +229,7 @@ Namespace BCCAS.Security
             End Try
         End Sub
 
-        Private Function FailureStatus(ex As Exception) As ExecuteCommandStatus
+        Private Shared Function FailureStatus(ex As Exception) As ExecuteCommandStatus
             If TypeOf ex Is ConnectionException Then Return ExecuteCommandStatus.NoConnect
             Return ExecuteCommandStatus.ExecuteError
         End Function
@@ -204,9 +242,36 @@ Namespace BCCAS.Security
             End Sub
         End Class
 
-    End Module
+    End Class
 
-    ''' <summary>The user's rights.</summary>
+    ''' <summary>Where the session's database is and how long its commands may take.</summary>
+    Public Class ConnectionParameters
+        Public ReadOnly Property Server As String = Settings.Value("Server", "127.0.0.1,1433")
+        Public ReadOnly Property DataBase As String = Settings.Value("Database", "BCC_2240")
+        Public ReadOnly Property Login As String = Settings.Value("Login", "")
+        Public ReadOnly Property Password As String = Settings.Value("Password", "")
+        Public ReadOnly Property ConnectTimeout As Integer = Settings.IntValue("ConnectTimeout", 15)
+        Public ReadOnly Property ExecuteTimeout As Integer = Settings.IntValue("ExecuteTimeout", 30)
+
+        Friend ReadOnly Property ConnectionString As String
+            Get
+                Dim builder As New SqlConnectionStringBuilder()
+                builder.DataSource = Server
+                builder.InitialCatalog = DataBase
+                If String.IsNullOrEmpty(Login) Then
+                    builder.IntegratedSecurity = True
+                Else
+                    builder.UserID = Login
+                    builder.Password = Password
+                End If
+                builder.Encrypt = False
+                builder.ConnectTimeout = ConnectTimeout
+                Return builder.ConnectionString
+            End Get
+        End Property
+    End Class
+
+    ''' <summary>The signed-in user and his rights. Its members are shared (Current.User is an instance of it).</summary>
     Public Class User
 
         <Flags>
@@ -250,6 +315,91 @@ Namespace BCCAS.Security
             RightsA = 16
         End Enum
 
+        Friend ReadOnly UserID As Integer
+        Friend ReadOnly UserLogin As String
+        Friend ReadOnly Audit As Boolean
+        Friend BanksList As List(Of Integer)
+        Friend ReadOnly Rights As UserDocuments
+
+        Friend Sub New(uid As Integer, login As String, isAudit As Boolean)
+            UserID = uid
+            UserLogin = If(String.IsNullOrEmpty(login), Environment.UserName, login)
+            Audit = isAudit
+            Rights = New UserDocuments(isAudit)
+        End Sub
+
+        Private Shared ReadOnly Property Signed As User
+            Get
+                Session.SignIn()
+                Return Session.User
+            End Get
+        End Property
+
+        Public Shared ReadOnly Property UID As Integer
+            Get
+                Return Signed.UserID
+            End Get
+        End Property
+
+        Public Shared ReadOnly Property Login As String
+            Get
+                Return Signed.UserLogin
+            End Get
+        End Property
+
+        Public Shared ReadOnly Property Name As String
+            Get
+                Return Signed.UserLogin
+            End Get
+        End Property
+
+        Public Shared ReadOnly Property NSet As Integer
+            Get
+                Return Settings.IntValue("NSet", 1)
+            End Get
+        End Property
+
+        Public Shared ReadOnly Property IsAUDIT As Boolean
+            Get
+                Return Signed.Audit
+            End Get
+        End Property
+
+        Public Shared ReadOnly Property IsOPER As Boolean
+            Get
+                Return Not Signed.Audit
+            End Get
+        End Property
+
+        Public Shared ReadOnly Property CanOpenClose As Boolean
+            Get
+                Return Not Signed.Audit
+            End Get
+        End Property
+
+        ''' <summary>The banks (branches) the user may work in.</summary>
+        Public Shared ReadOnly Property Banks As IEnumerable(Of Integer)
+            Get
+                Return Signed.BanksList
+            End Get
+        End Property
+
+        Public Shared ReadOnly Property Documents As UserDocuments
+            Get
+                Return Signed.Rights
+            End Get
+        End Property
+
+        ''' <summary>Arguments that hand this session on to another program of the platform.</summary>
+        Public Shared Function MakeCommandLineArgs() As String
+            Return String.Format("/BANKID={0} /UID={1}", Bank.ID, UID)
+        End Function
+
+        Public Shared Sub ShowInformation()
+            MessageBox.Show(String.Format("Пользователь: {0}{1}Идентификатор: {2}{1}Аудитор: {3}", Name, vbCrLf, UID, If(IsAUDIT, "да", "нет")),
+                            Application.Name, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Sub
+
         ''' <summary>The Windows account the program runs under, as DOMAIN\user.</summary>
         Public Shared ReadOnly Property GetWindowsIdentityName As String
             Get
@@ -257,6 +407,19 @@ Namespace BCCAS.Security
             End Get
         End Property
 
+    End Class
+
+    ''' <summary>The user's rights on document kinds: an auditor reads, every other user has full rights.</summary>
+    Public Class UserDocuments
+        Public ReadOnly Property VBK As User.Access
+        Public ReadOnly Property GraficFiles As User.Access
+
+        Friend Sub New(isAudit As Boolean)
+            Dim rights As User.Access = If(isAudit, User.Access.Read,
+                User.Access.Read Or User.Access.Insert Or User.Access.Edit Or User.Access.Delete Or User.Access.Authorise)
+            VBK = rights
+            GraficFiles = rights
+        End Sub
     End Class
 
 End Namespace
