@@ -1,3 +1,4 @@
+Imports BCCAS
 ''' <summary>
 ''' Print settings for four report kinds: VBK, SPD, SVO and PS. Each has a logo option and a stamp
 ''' option. The values live in globals that Load reads and Save writes to the INI file. Built stamps

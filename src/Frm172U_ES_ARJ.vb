@@ -1,5 +1,6 @@
 Imports System.IO
 Imports BCCAS
+Imports System
 
 ''' <summary>
 ''' Lists the encrypted messages in a folder and packs the selected ones into numbered ARJ archives

@@ -1,4 +1,5 @@
 Imports System.Data.SqlClient
+Imports BCCAS
 
 Partial Public Class Frm321P_ADD
     Inherits System.Windows.Forms.Form

@@ -3,6 +3,7 @@ Option Explicit On
 
 Imports VB = Microsoft.VisualBasic
 Imports BCCAS.TSGrids
+Imports BCCAS
 
 
 Public Class Frm4512U_ECVT_ARJ_KVIT

@@ -3,6 +3,7 @@ Imports System.Xml
 Imports System.IO
 Imports System.Data.SqlClient
 Imports BCCAS
+Imports System
 
 Public Class Frm788P_ES_ARJ_KVIT
 

@@ -5,6 +5,7 @@ Imports BCCAS
 Imports ClosedXML
 Imports System.IO
 Imports System.Web
+Imports BCCAS.Message
 Partial Public Class FrmLOG_IN_OUTD
     Inherits System.Windows.Forms.Form
 

@@ -2,6 +2,7 @@ Imports BCCAS.Data
 Imports BCCAS.Security
 Imports System.Windows.Forms
 Imports System.ComponentModel
+Imports BCCAS
 
 Public Class FrmMDI_RESIDENTS
   Implements MDI.IMDI

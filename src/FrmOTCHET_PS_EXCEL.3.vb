@@ -1,6 +1,7 @@
 Imports System.Data.OleDb
 Imports System.Data
 Imports System.Threading
+Imports BCCAS
 Partial Public Class FrmOTCHET_PS_EXCEL
     Inherits System.Windows.Forms.Form
     Private Sub PS_WORK()

@@ -7,6 +7,7 @@ Imports BCCAS.Convert
 Imports BCCAS.Output
 Imports ClosedXML.Excel
 Imports System.Runtime.InteropServices.Marshal
+Imports BCCAS.Message
 
 
 Partial Public Class FrmOplataD

@@ -1,5 +1,6 @@
 Imports System.Data.SqlClient
 Imports BCCAS
+Imports System
 
 Partial Public Class FrmOplataD
     Inherits System.Windows.Forms.Form

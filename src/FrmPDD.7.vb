@@ -4,6 +4,7 @@ Imports Microsoft.SqlServer.Server
 Imports ClosedXML.Excel
 Imports System.Security.Cryptography
 Imports ELSANOR.CommonUI
+Imports BCCAS.Message
 
 Partial Public Class FrmPDD
     Inherits Form

@@ -7,6 +7,7 @@ Imports CrystalDecisions.ReportSource
 Imports CrystalDecisions.Windows.Forms
 Imports System.Net.Mail
 Imports ClosedXML.Excel
+Imports BCCAS
 Partial Public Class FrmReportViewer
     Inherits System.Windows.Forms.Form
 

@@ -1,4 +1,5 @@
 Imports System.Data.SqlClient
+Imports BCCAS
 
 Partial Public Class FrmSPR_CONFIRMD_138I
     Inherits System.Windows.Forms.Form

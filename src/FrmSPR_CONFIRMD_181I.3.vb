@@ -1,6 +1,7 @@
 Imports BCCAS.Security
 Imports ClosedXML
 Imports ClosedXML.Excel
+Imports BCCAS
 
 Partial Public Class FrmSPR_CONFIRMD_181I
     Inherits System.Windows.Forms.Form

@@ -1,4 +1,5 @@
 Imports BCCAS
+Imports BCCAS.Message
 
 Partial Public Class FrmSPR_CONFIRM_VBKD
     Inherits System.Windows.Forms.Form

@@ -1,6 +1,7 @@
 Imports System.Runtime.InteropServices
 Imports BCCAS.Data
 Imports BCCAS.Security
+Imports BCCAS
 
 Partial Public Class FrmUK_Contract
     Inherits Form

@@ -1,3 +1,4 @@
+Imports BCCAS
 Partial Public Class FrmUK_Credit
     Inherits Form
 

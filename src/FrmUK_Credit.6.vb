@@ -3,6 +3,7 @@ Imports BCCAS.Data
 Imports BCCAS.Message
 Imports BCCAS.Security
 Imports BCCAS.TryConvert
+Imports BCCAS
 
 Partial Public Class FrmUK_Credit
 

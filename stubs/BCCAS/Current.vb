@@ -1,9 +1,9 @@
 ' Stands in for the platform library BCCAS: the session context. The platform's sign-in is not rebuilt:
 ' the session signs in from its settings (see Settings.vb) and loads the bank and the user's banks from the
 ' database; when the database cannot be reached the fields keep plain defaults from the settings.
-' Current.Bank, .User, .Sql, .Inifile and .Application are the classes BCCAS.Bank, Security.User, Security.Sql,
-' BCCAS.Inifile and BCCAS.Application, whose members are shared: so "Bank.ID", "User.UID", "Sql.NewSqlCommand"
-' mean the same whichever of Imports BCCAS, BCCAS.Current and BCCAS.Security a file has.
+' Current.Bank, .User, .Inifile and .Application are instances of BCCAS.Bank, Security.User, BCCAS.Inifile
+' and Application.ApplicationInfo, whose members are shared, and Current.Sql passes on to Security.Sql: so "Bank.ID",
+' "User.UID", "Sql.NewSqlCommand" mean the same whichever of Imports BCCAS, BCCAS.Current and BCCAS.Security a file has.
 Imports System.Data.SqlClient
 
 Namespace BCCAS.Current
@@ -23,11 +23,9 @@ Namespace BCCAS.Current
             End Get
         End Property
 
-        Public ReadOnly Property Sql As Security.Sql = New Security.Sql()
-
         Public ReadOnly Property Inifile As BCCAS.Inifile = New BCCAS.Inifile()
 
-        Public ReadOnly Property Application As BCCAS.Application = New BCCAS.Application()
+        Public ReadOnly Property Application As BCCAS.Application.ApplicationInfo = New BCCAS.Application.ApplicationInfo()
 
         ''' <summary>The business date of the session: the day it signed in.</summary>
         Public ReadOnly Property [Date] As Date
@@ -39,10 +37,47 @@ Namespace BCCAS.Current
 
         Public ReadOnly Property ProductName As String
             Get
-                Return BCCAS.Application.NameWithMainVersion
+                Return BCCAS.Application.ApplicationInfo.NameWithMainVersion
             End Get
         End Property
 
+    End Module
+End Namespace
+
+Namespace BCCAS.Current.Sql
+    ''' <summary>Current.Sql: the session's database (a namespace, so that a file can import it). Passes on to Security.Sql.</summary>
+    Public Module SqlFunctions
+        Public ReadOnly Property Parameters As Security.ConnectionParameters
+            Get
+                Return Security.Sql.Parameters
+            End Get
+        End Property
+
+        Public ReadOnly Property Connection As SqlConnection
+            Get
+                Return Security.Sql.Connection
+            End Get
+        End Property
+
+        Public ReadOnly Property AuthMode As Security.AuthenticationMode
+            Get
+                Return Security.Sql.AuthMode
+            End Get
+        End Property
+
+        Public ReadOnly Property ServerVersion As String
+            Get
+                Return Security.Sql.ServerVersion
+            End Get
+        End Property
+
+        Public Function NewSqlCommand(commandText As String, commandType As CommandType) As SqlCommand
+            Return Security.Sql.NewSqlCommand(commandText, commandType)
+        End Function
+
+        Public Function ExecuteCommand(command As SqlCommand) As Security.ExecuteInfo
+            Return Security.Sql.ExecuteCommand(command)
+        End Function
     End Module
 End Namespace
 
@@ -235,7 +270,7 @@ Namespace BCCAS
         Public Shared Function ChangeFilial() As Boolean
             Dim others As List(Of Integer) = Security.User.Banks.Where(Function(b) b <> ID).ToList()
             If others.Count = 0 Then Return False
-            Dim answer As String = Interaction.InputBox("Идентификатор Банка (Филиала Банка): " & String.Join(", ", others), Application.Name, CStr(others(0)))
+            Dim answer As String = Interaction.InputBox("Идентификатор Банка (Филиала Банка): " & String.Join(", ", others), Application.ApplicationInfo.Name, CStr(others(0)))
             Dim bankID As Integer
             If Not Integer.TryParse(answer, bankID) OrElse Not others.Contains(bankID) Then Return False
             Session.ChangeBank(bankID)

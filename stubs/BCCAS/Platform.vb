@@ -54,78 +54,12 @@ Namespace BCCAS
         RBD_Manager
     End Enum
 
-    ''' <summary>The running program as the platform names it, and the names of the platform's programs. Its members are
-    ''' shared (Current.Application is an instance of it); DoEvents, Exit and OpenForms are those of Windows Forms, so that
-    ''' "Application.X" keeps its meaning in files that import BCCAS.</summary>
-    Public Class Application
-        Private Shared ReadOnly _assembly As Assembly = If(Assembly.GetEntryAssembly(), Assembly.GetExecutingAssembly())
-
-        Friend Sub New()
-        End Sub
-
-        Public Shared ReadOnly Property Code As String
-            Get
-                Return _assembly.GetName().Name
-            End Get
-        End Property
-
-        Public Shared ReadOnly Property Name As String
-            Get
-                Dim product = _assembly.GetCustomAttribute(Of AssemblyProductAttribute)()
-                If product Is Nothing OrElse String.IsNullOrEmpty(product.Product) Then Return Code
-                Return product.Product
-            End Get
-        End Property
-
-        Public Shared ReadOnly Property MainVersion As String
-            Get
-                Dim version As Version = _assembly.GetName().Version
-                Return version.Major & "." & version.Minor
-            End Get
-        End Property
-
-        Public Shared ReadOnly Property NameWithMainVersion As String
-            Get
-                Return Name & " " & MainVersion
-            End Get
-        End Property
-
-        Public Shared Function GetName(type As ApplicationType) As String
-            Select Case type
-                Case ApplicationType.SubordinatedInstitutions : Return "Подчинённые учреждения"
-                Case ApplicationType.RBD_Manager : Return "Менеджер РБД"
-                Case Else : Return "BCCAS"
-            End Select
-        End Function
-
-        Public Shared Sub ShowAbout()
-            MessageBox.Show(NameWithMainVersion & vbCrLf & "Версия " & _assembly.GetName().Version.ToString(), Name, MessageBoxButtons.OK, MessageBoxIcon.Information)
-        End Sub
-
-        Public Shared Sub ShowContacts()
-            MessageBox.Show(NameWithMainVersion, Name, MessageBoxButtons.OK, MessageBoxIcon.Information)
-        End Sub
-
-        Public Shared Sub [Exit]()
-            System.Windows.Forms.Application.Exit()
-        End Sub
-
-        Public Shared Sub DoEvents()
-            System.Windows.Forms.Application.DoEvents()
-        End Sub
-
-        Public Shared ReadOnly Property OpenForms As FormCollection
-            Get
-                Return System.Windows.Forms.Application.OpenForms
-            End Get
-        End Property
-    End Class
 
     ''' <summary>Temporary files and folders of the session.</summary>
     Public Module SpecialDirectory
         Private ReadOnly Property TempRoot As String
             Get
-                Dim folder As String = Path.Combine(Path.GetTempPath(), Application.Code)
+                Dim folder As String = Path.Combine(Path.GetTempPath(), Application.ApplicationInfo.Code)
                 Directory.CreateDirectory(folder)
                 Return folder
             End Get
@@ -146,25 +80,25 @@ Namespace BCCAS
         End Function
     End Module
 
-    ''' <summary>Where the platform keeps its files.</summary>
-    Public Module Configuration
+    ''' <summary>Where the platform keeps its files (a class, so that its Type stays inside it).</summary>
+    Public NotInheritable Class Configuration
         Public Enum Type
             BccasIni
             Local
         End Enum
 
         ''' <summary>The folder of the running program.</summary>
-        Public ReadOnly Property StartupPath As String
+        Public Shared ReadOnly Property StartupPath As String
             Get
                 Return AppDomain.CurrentDomain.BaseDirectory.TrimEnd(Path.DirectorySeparatorChar, Path.AltDirectorySeparatorChar)
             End Get
         End Property
 
         ''' <summary>The program's ini file, beside it; both kinds are the same file here.</summary>
-        Public Function GetFile(type As Type) As String
-            Return Path.Combine(StartupPath, Application.Code & ".ini")
+        Public Shared Function GetFile(type As Type) As String
+            Return Path.Combine(StartupPath, Application.ApplicationInfo.Code & ".ini")
         End Function
-    End Module
+    End Class
 
     ''' <summary>The program's ini file: keys of the section [application code], and keys of any section. Its members are
     ''' shared (Current.Inifile is an instance of it).</summary>
@@ -173,7 +107,7 @@ Namespace BCCAS
         End Sub
 
         Public Shared Function Read(key As String, defaultValue As String) As String
-            Dim value As String = IniFileText.ReadValue(Configuration.GetFile(Configuration.Type.BccasIni), Application.Code, key)
+            Dim value As String = IniFileText.ReadValue(Configuration.GetFile(Configuration.Type.BccasIni), Application.ApplicationInfo.Code, key)
             Return If(value, defaultValue)
         End Function
 
@@ -184,7 +118,7 @@ Namespace BCCAS
         End Function
 
         Public Shared Sub Write(key As String, value As Object)
-            IniFileText.WriteValue(Configuration.GetFile(Configuration.Type.BccasIni), Application.Code, key, CStr(value))
+            IniFileText.WriteValue(Configuration.GetFile(Configuration.Type.BccasIni), Application.ApplicationInfo.Code, key, CStr(value))
         End Sub
 
         Public Shared Sub Write(section As String, key As String, value As String, Optional type As Configuration.Type = Configuration.Type.BccasIni)
@@ -256,62 +190,62 @@ Namespace BCCAS
 
 
     ''' <summary>Helpers the older modules call.</summary>
-    Public Module Common
-        Public ReadOnly Property gBANK_ID As Integer
+    Public NotInheritable Class Common
+        Public Shared ReadOnly Property gBANK_ID As Integer
             Get
                 Return Bank.ID
             End Get
         End Property
 
-        Public ReadOnly Property gBaseDate As Date
+        Public Shared ReadOnly Property gBaseDate As Date
             Get
                 Return Current.Date
             End Get
         End Property
 
-        Public ReadOnly Property gCommandTimeout As Integer
+        Public Shared ReadOnly Property gCommandTimeout As Integer
             Get
                 Return Security.Sql.Parameters.ExecuteTimeout
             End Get
         End Property
 
-        Public ReadOnly Property gConString As System.Data.SqlClient.SqlConnection
+        Public Shared ReadOnly Property gConString As System.Data.SqlClient.SqlConnection
             Get
                 Return Security.Sql.Connection
             End Get
         End Property
 
         ''' <summary>"dd/MM/yyyy" or "dd-MM-yyyy" to "dd.MM.yyyy".</summary>
-        Public Function ChangeSepDate(text As Object) As String
+        Public Shared Function ChangeSepDate(text As Object) As String
             Return CStr(text).Replace("/"c, "."c).Replace("-"c, "."c)
         End Function
 
-        Public Function FormatApostropheForSQL(text As String) As String
+        Public Shared Function FormatApostropheForSQL(text As String) As String
             Return text.Replace("'", "''")
         End Function
 
-        Public Function FormatDateForDDdotMMdotYYYY_HHMM(value As Date) As String
+        Public Shared Function FormatDateForDDdotMMdotYYYY_HHMM(value As Date) As String
             Return value.ToString("dd.MM.yyyy HH:mm", CultureInfo.InvariantCulture)
         End Function
 
         ''' <summary>"dd.MM.yyyy[ HH:mm]" to the SQL literal 'yyyyMMdd[ HH:mm]'.</summary>
-        Public Function FormatDateForSQL2(text As String) As String
+        Public Shared Function FormatDateForSQL2(text As String) As String
             Dim value As Date = Date.ParseExact(text.Trim(), {"dd.MM.yyyy HH:mm", "dd.MM.yyyy"}, CultureInfo.InvariantCulture, DateTimeStyles.None)
             Return "'" & value.ToString(If(text.Trim().Length > 10, "yyyyMMdd HH:mm", "yyyyMMdd"), CultureInfo.InvariantCulture) & "'"
         End Function
 
         ''' <summary>"dd.MM.yyyy" to "yyyyMMdd", so that two dates compare as strings.</summary>
-        Public Function FormatDateForEqual(text As String) As String
+        Public Shared Function FormatDateForEqual(text As String) As String
             Dim value As Date = Date.ParseExact(text.Trim(), "dd.MM.yyyy", CultureInfo.InvariantCulture)
             Return value.ToString("yyyyMMdd", CultureInfo.InvariantCulture)
         End Function
 
-        Public Sub MsgError(text As String, caption As String)
+        Public Shared Sub MsgError(text As String, caption As String)
             Message.Error(text, caption)
         End Sub
 
         ''' <summary>Makes the labels of the form bold.</summary>
-        Public Sub SetLabelsBold(form As Control)
+        Public Shared Sub SetLabelsBold(form As Control)
             For Each child As Control In form.Controls
                 If TypeOf child Is Label Then child.Font = New Font(child.Font, FontStyle.Bold)
                 If child.HasChildren Then SetLabelsBold(child)
@@ -321,6 +255,6 @@ Namespace BCCAS
         Public Enum UserOperations
             AddNew = 0
         End Enum
-    End Module
+    End Class
 
 End Namespace

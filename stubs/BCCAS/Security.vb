@@ -397,7 +397,7 @@ Namespace BCCAS.Security
 
         Public Shared Sub ShowInformation()
             MessageBox.Show(String.Format("Пользователь: {0}{1}Идентификатор: {2}{1}Аудитор: {3}", Name, vbCrLf, UID, If(IsAUDIT, "да", "нет")),
-                            Application.Name, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                            Application.ApplicationInfo.Name, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Sub
 
         ''' <summary>The Windows account the program runs under, as DOMAIN\user.</summary>
