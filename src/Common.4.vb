@@ -9,7 +9,7 @@ Partial Module Common
         ' order.
         strYear = IIf(strYear.Length < 4, strYear.PadLeft(4, "0"c), strYear)
         strMonth = IIf(Month(dMyDate) < 10, "0", "") & Month(dMyDate)
-        strDay = IIf(Day(dMyDate) < 10, "0", "") & Day(dMyDate)
+        strDay = IIf(DateAndTime.Day(dMyDate) < 10, "0", "") & DateAndTime.Day(dMyDate)
         strHour = IIf(Hour(dMyDate) < 10, "0", "") & Hour(dMyDate)
         strMinute = IIf(Minute(dMyDate) < 10, "0", "") & Minute(dMyDate)
         strSecond = IIf(Second(dMyDate) < 10, "0", "") & Second(dMyDate)
@@ -27,7 +27,7 @@ Partial Module Common
         strYear = Year(dMyDate)
         strYear = IIf(strYear.Length < 4, strYear.PadLeft(4, "0"c), strYear)
         strMonth = IIf(Month(dMyDate) < 10, "0", "") & Month(dMyDate)
-        strDay = IIf(Day(dMyDate) < 10, "0", "") & Day(dMyDate)
+        strDay = IIf(DateAndTime.Day(dMyDate) < 10, "0", "") & DateAndTime.Day(dMyDate)
         strHour = IIf(Hour(dMyDate) < 10, "0", "") & Hour(dMyDate)
         strMinute = IIf(Minute(dMyDate) < 10, "0", "") & Minute(dMyDate)
         strSecond = IIf(Second(dMyDate) < 10, "0", "") & Second(dMyDate)
@@ -285,7 +285,7 @@ Partial Module Common
 
         strY = Year(gBaseDate)
         strM = IIf(Month(gBaseDate) < 10, "0", "") & Month(gBaseDate)
-        strD = IIf(Day(gBaseDate) < 10, "0", "") & Day(gBaseDate)
+        strD = IIf(DateAndTime.Day(gBaseDate) < 10, "0", "") & DateAndTime.Day(gBaseDate)
 
         strRet = strY & strM & strD
 
@@ -302,7 +302,7 @@ Partial Module Common
         Dim strY, strM, strD, strH, strMinute, strSS, strRet As String
         strY = Year(dMyDate).ToString
         strM = IIf(Month(dMyDate) < 10, "0", "") & Month(dMyDate).ToString
-        strD = IIf(Day(dMyDate) < 10, "0", "") & Day(dMyDate).ToString
+        strD = IIf(DateAndTime.Day(dMyDate) < 10, "0", "") & DateAndTime.Day(dMyDate).ToString
         strH = IIf(Hour(dMyDate) < 10, "0", "") & Hour(dMyDate).ToString
         strMinute = IIf(Minute(dMyDate) < 10, "0", "") & Minute(dMyDate).ToString
         strSS = IIf(Second(dMyDate) < 10, "0", "") & Second(dMyDate).ToString
@@ -316,7 +316,7 @@ Partial Module Common
         Dim strY, strM, strD, strRet As String
         strY = Year(dMyDate).ToString
         strM = IIf(Month(dMyDate) < 10, "0", "") & Month(dMyDate).ToString
-        strD = IIf(Day(dMyDate) < 10, "0", "") & Day(dMyDate).ToString
+        strD = IIf(DateAndTime.Day(dMyDate) < 10, "0", "") & DateAndTime.Day(dMyDate).ToString
 
         ' Needs a year of at least four digits, or Substring(2, 2) fails.
         strY = strY.Substring(2, 2)
@@ -467,13 +467,13 @@ Partial Module Common
 
     Public Sub WaitFiveSeconds()
         Dim datTimeStart, datTimeEnd As Double
-        datTimeStart = Timer
+        datTimeStart = DateAndTime.Timer
         datTimeEnd = datTimeStart + 5
         ' Spins on the calling thread for five seconds; nothing else is processed meanwhile.
-        Do Until Timer >= datTimeEnd
+        Do Until DateAndTime.Timer >= datTimeEnd
         Loop
         Dim aa As Double
-        aa = Timer
+        aa = DateAndTime.Timer
     End Sub
 
     Public Function FormatDateForDDdotMMdotYYYY(ByVal dMyDate As Date) As String
@@ -482,7 +482,7 @@ Partial Module Common
         strY = Year(dMyDate)
         strY = IIf(strY.Length < 4, strY.PadLeft(4, "0"c), strY)
         strM = IIf(Month(dMyDate) < 10, "0", "") & Month(dMyDate)
-        strD = IIf(Day(dMyDate) < 10, "0", "") & Day(dMyDate)
+        strD = IIf(DateAndTime.Day(dMyDate) < 10, "0", "") & DateAndTime.Day(dMyDate)
         strOut = strD & "." & strM & "." & strY
         FormatDateForDDdotMMdotYYYY = strOut
     End Function
@@ -491,7 +491,7 @@ Partial Module Common
         Dim strY, strM, strD, strH, strMinute, strOut As String
         strY = Year(dMyDate)
         strM = IIf(Month(dMyDate) < 10, "0", "") & Month(dMyDate)
-        strD = IIf(Day(dMyDate) < 10, "0", "") & Day(dMyDate)
+        strD = IIf(DateAndTime.Day(dMyDate) < 10, "0", "") & DateAndTime.Day(dMyDate)
         ' Hour is 0 to 23, so the time is 24-hour.
         strH = IIf(Hour(dMyDate) < 10, "0", "") & Hour(dMyDate)
         strMinute = IIf(Minute(dMyDate) < 10, "0", "") & Minute(dMyDate)

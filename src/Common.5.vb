@@ -489,7 +489,7 @@ Partial Module Common
         Dim stYear As String = Year(dMyDate)
         stYear = IIf(stYear.Length < 4, stYear.PadLeft(4, "0"), stYear)
         Dim stMonth As String = IIf(Month(dMyDate) < 10, "0", "") & Month(dMyDate)
-        Dim stDay As String = IIf(Day(dMyDate) < 10, "0", "") & Day(dMyDate)
+        Dim stDay As String = IIf(DateAndTime.Day(dMyDate) < 10, "0", "") & DateAndTime.Day(dMyDate)
 
         FormatDateForYYYY_MM_DD = stYear & "_" & stMonth & "_" & stDay
     End Function
@@ -501,7 +501,7 @@ Partial Module Common
         Dim stYear As String = Year(dMyDate)
         stYear = IIf(stYear.Length < 4, stYear.PadLeft(4, "0"), stYear)
         Dim stMonth As String = IIf(Month(dMyDate) < 10, "0", "") & Month(dMyDate)
-        Dim stDay As String = IIf(Day(dMyDate) < 10, "0", "") & Day(dMyDate)
+        Dim stDay As String = IIf(DateAndTime.Day(dMyDate) < 10, "0", "") & DateAndTime.Day(dMyDate)
 
         FormatDateForDD_MM_YYYY = stDay & "_" & stMonth & "_" & stYear
     End Function
@@ -519,7 +519,7 @@ Partial Module Common
         stYear = IIf(stYear.Length < 4, stYear.PadLeft(4, "0"), stYear)
         Dim stMonth As String = IIf(Month(dMyDate) < 10, "0", "") & Month(dMyDate)
 
-        FormatDateForDDMMYYYY = IIf(Day(dMyDate) < 10, "0", "") & Day(dMyDate) & stMonth & stYear
+        FormatDateForDDMMYYYY = IIf(DateAndTime.Day(dMyDate) < 10, "0", "") & DateAndTime.Day(dMyDate) & stMonth & stYear
     End Function
 
     ''' <summary>
@@ -564,7 +564,7 @@ Partial Module Common
         Dim stYear As String = Year(dMyDate)
         stYear = IIf(stYear.Length < 4, stYear.PadLeft(4, "0"), stYear)
         Dim stMonth As String = IIf(Month(dMyDate) < 10, "0", "") & Month(dMyDate)
-        Dim stDay As String = IIf(Day(dMyDate) < 10, "0", "") & Day(dMyDate)
+        Dim stDay As String = IIf(DateAndTime.Day(dMyDate) < 10, "0", "") & DateAndTime.Day(dMyDate)
 
         FormatDateForYYYYMMDD = stYear & stMonth & stDay
     End Function
@@ -581,7 +581,7 @@ Partial Module Common
         Dim stYear As String = Year(dMyDate)
         stYear = IIf(stYear.Length < 4, stYear.PadLeft(4, "0"), stYear)
         Dim stMonth As String = IIf(Month(dMyDate) < 10, "0", "") & Month(dMyDate)
-        Dim stDay As String = IIf(Day(dMyDate) < 10, "0", "") & Day(dMyDate)
+        Dim stDay As String = IIf(DateAndTime.Day(dMyDate) < 10, "0", "") & DateAndTime.Day(dMyDate)
         ' Hour returns 0-23, so times are 24-hour with no AM/PM marker.
         Dim sthh As String = IIf(Hour(dMyDate) < 10, "0", "") & Hour(dMyDate)
         Dim stmm As String = IIf(Minute(dMyDate) < 10, "0", "") & Minute(dMyDate)
@@ -600,7 +600,7 @@ Partial Module Common
         Dim stYear As String = Year(dMyDate)
         stYear = IIf(stYear.Length < 4, stYear.PadLeft(4, "0"), stYear)
         Dim stMonth As String = IIf(Month(dMyDate) < 10, "0", "") & Month(dMyDate)
-        Dim stDay As String = IIf(Day(dMyDate) < 10, "0", "") & Day(dMyDate)
+        Dim stDay As String = IIf(DateAndTime.Day(dMyDate) < 10, "0", "") & DateAndTime.Day(dMyDate)
         ' Seconds are dropped, leaving 12 digits in total.
         Dim sthh As String = IIf(Hour(dMyDate) < 10, "0", "") & Hour(dMyDate)
         Dim stmm As String = IIf(Minute(dMyDate) < 10, "0", "") & Minute(dMyDate)
@@ -618,7 +618,7 @@ Partial Module Common
         Dim stYear As String = Year(dMyDate)
         stYear = IIf(stYear.Length < 4, stYear.PadLeft(4, "0"), stYear)
         Dim stMonth As String = IIf(Month(dMyDate) < 10, "0", "") & Month(dMyDate)
-        Dim stDay As String = IIf(Day(dMyDate) < 10, "0", "") & Day(dMyDate)
+        Dim stDay As String = IIf(DateAndTime.Day(dMyDate) < 10, "0", "") & DateAndTime.Day(dMyDate)
         Dim sthh As String = IIf(Hour(dMyDate) < 10, "0", "") & Hour(dMyDate)
         Dim stmm As String = IIf(Minute(dMyDate) < 10, "0", "") & Minute(dMyDate)
         Dim stss As String = IIf(Second(dMyDate) < 10, "0", "") & Second(dMyDate)
@@ -637,7 +637,7 @@ Partial Module Common
         Dim stYear As String = Year(dMyDate)
         stYear = IIf(stYear.Length < 4, stYear.PadLeft(4, "0"), stYear)
         Dim stMonth As String = IIf(Month(dMyDate) < 10, "0", "") & Month(dMyDate)
-        Dim stDay As String = IIf(Day(dMyDate) < 10, "0", "") & Day(dMyDate)
+        Dim stDay As String = IIf(DateAndTime.Day(dMyDate) < 10, "0", "") & DateAndTime.Day(dMyDate)
         Dim sthh As String = IIf(Hour(dMyDate) < 10, "0", "") & Hour(dMyDate)
         Dim stmm As String = IIf(Minute(dMyDate) < 10, "0", "") & Minute(dMyDate)
         Dim stss As String = IIf(Second(dMyDate) < 10, "0", "") & Second(dMyDate)

@@ -830,7 +830,7 @@ Public Class Frm172U_ES_ARJ_KVIT
                 D_F_for_U172 = GridDoc.Item(iRow, GetColNumberByName(ts, tsColumnsCount, "DATE_ARH"))
                 ' Only the calendar date of DATE_ARH is passed to the procedure; the time part is
                 ' dropped.
-                D_F_for_U172 = New Date(Year(D_F_for_U172), Month(D_F_for_U172), Day(D_F_for_U172))
+                D_F_for_U172 = New Date(Year(D_F_for_U172), Month(D_F_for_U172), DateAndTime.Day(D_F_for_U172))
 
                 D_REPLY = GridDoc.Item(iRow, GetColNumberByName(ts, tsColumnsCount, "DATE_UV"))
                 D_REPLY_TIME = GridDoc.Item(iRow, GetColNumberByName(ts, tsColumnsCount, "TIME_UV"))
@@ -838,7 +838,7 @@ Public Class Frm172U_ES_ARJ_KVIT
                 ' and second. For example, "14:05:30" gives 14, 5 and 30. This depends on FillGrid
                 ' storing the value through SetColonForDate; any other layout breaks these
                 ' substrings.
-                D_REPLY = New Date(Year(D_REPLY), Month(D_REPLY), Day(D_REPLY), D_REPLY_TIME.ToString.Trim.Substring(0, 2), D_REPLY_TIME.ToString.Trim.Substring(3, 2), D_REPLY_TIME.ToString.Trim.Substring(6, 2))
+                D_REPLY = New Date(Year(D_REPLY), Month(D_REPLY), DateAndTime.Day(D_REPLY), D_REPLY_TIME.ToString.Trim.Substring(0, 2), D_REPLY_TIME.ToString.Trim.Substring(3, 2), D_REPLY_TIME.ToString.Trim.Substring(6, 2))
 
                 'Корректировка информации в таблице U172_ES
                 If SaveUV(uv, D_F_for_U172, GridDoc.Item(iRow, GetColNumberByName(ts, tsColumnsCount, "ARH")).ToString.Trim, PR_KVITOK, D_REPLY) Then

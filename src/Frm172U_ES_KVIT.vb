@@ -925,14 +925,14 @@ Exit_Function:
                 sTIME_ES = CStr(GridDoc(i, GetColNumberByName(ts, tsColumnsCount, "TIME_ES")))
                 ' The date part comes from DATE_ES and the time part from TIME_ES. For example, a
                 ' TIME_ES of "14:07:09" supplies hour 14, minute 7 and second 9.
-                dD_ES = (New Date(Year(dD_ES), Month(dD_ES), Day(dD_ES), _
+                dD_ES = (New Date(Year(dD_ES), Month(dD_ES), DateAndTime.Day(dD_ES), _
                         CInt(sTIME_ES.ToString.Trim.Substring(0, 2)), _
                         CInt(sTIME_ES.ToString.Trim.Substring(3, 2)), _
                         CInt(sTIME_ES.ToString.Trim.Substring(6, 2))))
 
                 dD_REPLY = CDate(GridDoc(i, GetColNumberByName(ts, tsColumnsCount, "DATE_KVIT")))
                 sTIME_REPLY = CStr(GridDoc(i, GetColNumberByName(ts, tsColumnsCount, "TIME_KVIT")))
-                dD_REPLY = (New Date(Year(dD_REPLY), Month(dD_REPLY), Day(dD_REPLY), _
+                dD_REPLY = (New Date(Year(dD_REPLY), Month(dD_REPLY), DateAndTime.Day(dD_REPLY), _
                         CInt(sTIME_REPLY.ToString.Trim.Substring(0, 2)), _
                         CInt(sTIME_REPLY.ToString.Trim.Substring(3, 2)), _
                         CInt(sTIME_REPLY.ToString.Trim.Substring(6, 2))))

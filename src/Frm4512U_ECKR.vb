@@ -120,10 +120,10 @@ Public Class Frm4512U_ECKR
             Else
                 sDateFormat += "0" + Month(gBaseDate).ToString
             End If
-            If Day(gBaseDate) >= 10 Then
-                sDateFormat += Day(gBaseDate).ToString
+            If DateAndTime.Day(gBaseDate) >= 10 Then
+                sDateFormat += DateAndTime.Day(gBaseDate).ToString
             Else
-                sDateFormat = sDateFormat + "0" + Day(gBaseDate).ToString
+                sDateFormat = sDateFormat + "0" + DateAndTime.Day(gBaseDate).ToString
             End If
 
             sDateFormat = sDateFormat + Format(DateTime.Now, "HHmm")

@@ -879,11 +879,11 @@ Public Class Frm4512U_ECKR_KVIT
                 st_D_ES_Date = CType(GridDoc.Item(i, TSGrids.GetColNumberByName(ts, tsColumnsCount, "TIME_ES")), String)
                 ' TIME_ES holds HH:MM:SS after SetColonForDate, so offsets 0, 3 and 6 give hours,
                 ' minutes and seconds, e.g. 14:05:30 gives 14, 5 and 30.
-                st_D_ES = New DateTime(Year(dD_ES), Month(dD_ES), Day(dD_ES), CInt(st_D_ES_Date.ToString.Trim.Substring(0, 2)), CInt(st_D_ES_Date.ToString.Trim.Substring(3, 2)), CInt(st_D_ES_Date.ToString.Trim.Substring(6, 2)))
+                st_D_ES = New DateTime(Year(dD_ES), Month(dD_ES), DateAndTime.Day(dD_ES), CInt(st_D_ES_Date.ToString.Trim.Substring(0, 2)), CInt(st_D_ES_Date.ToString.Trim.Substring(3, 2)), CInt(st_D_ES_Date.ToString.Trim.Substring(6, 2)))
 
                 dD_REPLY = CType(GridDoc.Item(i, TSGrids.GetColNumberByName(ts, tsColumnsCount, "DATE_KVIT")), Date)
                 st_D_REPLY_Date = CType(GridDoc.Item(i, TSGrids.GetColNumberByName(ts, tsColumnsCount, "TIME_KVIT")), String)
-                st_D_REPLY = New DateTime(Year(dD_REPLY), Month(dD_REPLY), Day(dD_REPLY), CInt(st_D_REPLY_Date.ToString.Trim.Substring(0, 2)), CInt(st_D_REPLY_Date.ToString.Trim.Substring(3, 2)), CInt(st_D_REPLY_Date.ToString.Trim.Substring(6, 2)))
+                st_D_REPLY = New DateTime(Year(dD_REPLY), Month(dD_REPLY), DateAndTime.Day(dD_REPLY), CInt(st_D_REPLY_Date.ToString.Trim.Substring(0, 2)), CInt(st_D_REPLY_Date.ToString.Trim.Substring(3, 2)), CInt(st_D_REPLY_Date.ToString.Trim.Substring(6, 2)))
 
                 If SaveEС(strPathNameECKR, _
                GridDoc.Item(i, TSGrids.GetColNumberByName(ts, tsColumnsCount, "N_PS")).ToString.Trim, _

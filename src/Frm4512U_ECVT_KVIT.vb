@@ -878,13 +878,13 @@ Public Class Frm4512U_ECVT_KVIT
                 ' "14:07:09", the substrings at 0, 3 and 6 give hour 14, minute 7 and second 9 on
                 ' the DATE_ES day. The text needs at least eight characters, with two-digit fields
                 ' in those places.
-                Dim DT_ES As System.DateTime = New System.DateTime(Year(DATE_PC), Month(DATE_PC), Day(DATE_PC), CInt(strDATE_PС.ToString.Trim.Substring(0, 2)), CInt(strDATE_PС.ToString.Trim.Substring(3, 2)), CInt(strDATE_PС.ToString.Trim.Substring(6, 2)))
+                Dim DT_ES As System.DateTime = New System.DateTime(Year(DATE_PC), Month(DATE_PC), DateAndTime.Day(DATE_PC), CInt(strDATE_PС.ToString.Trim.Substring(0, 2)), CInt(strDATE_PС.ToString.Trim.Substring(3, 2)), CInt(strDATE_PС.ToString.Trim.Substring(6, 2)))
 
                 'Параметры даты-времени формирования квитанции
                 DATE_DOC = CDate(GridDoc.Item(pi, GetColNumberByName(ts, tsColumnsCount, "DATE_KVIT")))
                 strDATE_DOC = CStr(GridDoc.Item(pi, GetColNumberByName(ts, tsColumnsCount, "TIME_KVIT")))
                 ' The receipt's own date and time are combined the same way.
-                Dim DT_REPLY As System.DateTime = New System.DateTime(Year(DATE_DOC), Month(DATE_DOC), Day(DATE_DOC), CInt(strDATE_DOC.ToString.Trim.Substring(0, 2)), CInt(strDATE_DOC.ToString.Trim.Substring(3, 2)), CInt(strDATE_DOC.ToString.Trim.Substring(6, 2)))
+                Dim DT_REPLY As System.DateTime = New System.DateTime(Year(DATE_DOC), Month(DATE_DOC), DateAndTime.Day(DATE_DOC), CInt(strDATE_DOC.ToString.Trim.Substring(0, 2)), CInt(strDATE_DOC.ToString.Trim.Substring(3, 2)), CInt(strDATE_DOC.ToString.Trim.Substring(6, 2)))
 
                 ' File names starting with N go to the _FNS procedure and all others go to SaveEС.
                 ' The status check above has already ensured that only "ЭКВТ получено" reaches the

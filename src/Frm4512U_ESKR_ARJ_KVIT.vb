@@ -743,14 +743,14 @@ Public Class Frm4512U_ESKR_ARJ_KVIT
                 DATE_ARH = CType(GridDoc.Item(j, GetColNumberByName(ts, tsColumnsCount, "DATE_ARH")), Date)
                 ' Only the calendar date of DATE_ARH is kept, so @DATE_F never carries a time of
                 ' day.
-                DATE_ARH = New Date(Year(DATE_ARH), Month(DATE_ARH), Day(DATE_ARH))
+                DATE_ARH = New Date(Year(DATE_ARH), Month(DATE_ARH), DateAndTime.Day(DATE_ARH))
                 DATE_UV = CType(GridDoc.Item(j, GetColNumberByName(ts, tsColumnsCount, "DATE_UV")), Date)
                 TIME_UV = GridDoc.Item(j, GetColNumberByName(ts, tsColumnsCount, "TIME_UV"))
                 ' TIME_UV is cut at fixed positions 0, 3 and 6, so it must hold two-digit hours,
                 ' minutes and seconds with one separator character between them. For example,
                 ' "14:05:30" gives 14 h 5 min 30 s. These are added to the date part of DATE_UV,
                 ' and the result is passed as @D_REPLY.
-                DATE_UV = New Date(Year(DATE_UV), Month(DATE_UV), Day(DATE_UV), CType(TIME_UV.ToString.Trim.Substring(0, 2), Integer), CType(TIME_UV.ToString.Trim.Substring(3, 2), Integer), CType(TIME_UV.ToString.Trim.Substring(6, 2), Integer))
+                DATE_UV = New Date(Year(DATE_UV), Month(DATE_UV), DateAndTime.Day(DATE_UV), CType(TIME_UV.ToString.Trim.Substring(0, 2), Integer), CType(TIME_UV.ToString.Trim.Substring(3, 2), Integer), CType(TIME_UV.ToString.Trim.Substring(6, 2), Integer))
 
                 If SaveUV(_PathFile_KVIT, DATE_ARH, GridDoc.Item(j, GetColNumberByName(ts, tsColumnsCount, "ARH")).ToString.Trim, STATUS_CHECK, DATE_UV) Then
                     CountOK = CountOK + 1

@@ -741,11 +741,11 @@ Public Class Frm4512U_ESKR_KVIT
                 ' Joins the stored date with the text time by fixed positions. For example,
                 ' "14:07:30" gives hours 14, minutes 7, seconds 30, so TIME_ES must keep the
                 ' HH:MM:SS layout.
-                dD_ES = New DateTime(Year(dD_ES), Month(dD_ES), Day(dD_ES), CInt(sT_ES.ToString.Trim.Substring(0, 2)), CInt(sT_ES.ToString.Trim.Substring(3, 2)), CInt(sT_ES.ToString.Trim.Substring(6, 2)))
+                dD_ES = New DateTime(Year(dD_ES), Month(dD_ES), DateAndTime.Day(dD_ES), CInt(sT_ES.ToString.Trim.Substring(0, 2)), CInt(sT_ES.ToString.Trim.Substring(3, 2)), CInt(sT_ES.ToString.Trim.Substring(6, 2)))
 
                 dD_REPLY = GridDoc(ik, TSGrids.GetColNumberByName(ts, tsColumnsCount, "DATE_KVIT"))
                 sT_REPLY = GridDoc(ik, TSGrids.GetColNumberByName(ts, tsColumnsCount, "TIME_KVIT"))
-                dD_REPLY = New DateTime(Year(dD_REPLY), Month(dD_REPLY), Day(dD_REPLY), CInt(sT_REPLY.ToString.Trim.Substring(0, 2)), CInt(sT_REPLY.ToString.Trim.Substring(3, 2)), CInt(sT_REPLY.ToString.Trim.Substring(6, 2)))
+                dD_REPLY = New DateTime(Year(dD_REPLY), Month(dD_REPLY), DateAndTime.Day(dD_REPLY), CInt(sT_REPLY.ToString.Trim.Substring(0, 2)), CInt(sT_REPLY.ToString.Trim.Substring(3, 2)), CInt(sT_REPLY.ToString.Trim.Substring(6, 2)))
 
                 If SaveEM(PathToKVITOK, GridDoc(ik, TSGrids.GetColNumberByName(ts, tsColumnsCount, "N_PS")).ToString.Trim,
                     GridDoc(ik, TSGrids.GetColNumberByName(ts, tsColumnsCount, "SIZE_ES")).ToString.Trim, dD_ES, dD_REPLY, sSTATUS_CHECK,

@@ -766,14 +766,14 @@ Public Class Frm4512U_ESVT_ARJ_KVIT
                 ' CheckFillCurRow. So the date and time cells are filled here.
                 dD_ES = CDate(GridDoc.Item(i, TSGrids.GetColNumberByName(ts, tsColumnsCount, "DATE_ARH")))
                 ' The time part is dropped, so only the day of DATE_ARH is passed as @DATE_F.
-                dD_ES = New Date(Year(dD_ES), Month(dD_ES), Day(dD_ES))
+                dD_ES = New Date(Year(dD_ES), Month(dD_ES), DateAndTime.Day(dD_ES))
 
                 dD_REPLY = CDate(GridDoc.Item(i, TSGrids.GetColNumberByName(ts, tsColumnsCount, "DATE_UV")))
                 sT_REPLY = CStr(GridDoc.Item(i, TSGrids.GetColNumberByName(ts, tsColumnsCount, "TIME_UV")))
 
                 ' TIME_UV must be in HH:MM:SS form, read as fixed two-digit pieces. For example,
                 ' "14:05:09" gives hour 14, minute 5 and second 9, added to the DATE_UV day.
-                dD_ES_REPLY = New Date(Year(dD_REPLY), Month(dD_REPLY), Day(dD_REPLY), _
+                dD_ES_REPLY = New Date(Year(dD_REPLY), Month(dD_REPLY), DateAndTime.Day(dD_REPLY), _
                                        CInt(sT_REPLY.ToString.Trim.Substring(0, 2)), CInt(sT_REPLY.ToString.Trim.Substring(3, 2)), CInt(sT_REPLY.ToString.Trim.Substring(6, 2)))
 
 

@@ -737,14 +737,14 @@ Public Class Frm788P_ES_ARJ_KVIT
                 DATE_F = CDate(GridDoc(i, GetColNumberByName(ts, tsColumnsCount, "DATE_ARH")))
                 ' The time part is dropped so that only the archive file's calendar date is passed
                 ' as @DATE_F.
-                DATE_F = New Date(Year(DATE_F), Month(DATE_F), Day(DATE_F))
+                DATE_F = New Date(Year(DATE_F), Month(DATE_F), DateAndTime.Day(DATE_F))
                 D_REPLY = CDate(GridDoc(i, GetColNumberByName(ts, tsColumnsCount, "DATE_UV")))
                 TIME_REPLY = CStr(GridDoc(i, GetColNumberByName(ts, tsColumnsCount, "TIME_UV")))
 
                 ' TIME_UV is read at fixed positions 0, 3 and 6, so it must be in HH:MM:SS form
                 ' with separators. For example, "14:05:30" gives 14 h, 5 min, 30 s on the notice
                 ' date.
-                D_REPLY = New Date(Year(D_REPLY), Month(D_REPLY), Day(D_REPLY), _
+                D_REPLY = New Date(Year(D_REPLY), Month(D_REPLY), DateAndTime.Day(D_REPLY), _
                             (CInt(TIME_REPLY.ToString().Trim().Substring(0, 2))), _
                             (CInt(TIME_REPLY.ToString().Trim().Substring(3, 2))), _
                             (CInt(TIME_REPLY.ToString().Trim().Substring(6, 2))))

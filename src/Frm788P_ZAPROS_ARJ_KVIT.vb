@@ -658,10 +658,10 @@ Public Class Frm788P_ZAPROS_ARJ_KVIT
                 End If
                 DATE_F = CDate(GridDoc(i, getColNumberByName(ts, tsColumnsCount, "DATE_ARH")))
                 ' The time part is dropped so only the calendar date of the archive file is sent.
-                DATE_F = New Date(Year(DATE_F), Month(DATE_F), Day(DATE_F))
+                DATE_F = New Date(Year(DATE_F), Month(DATE_F), DateAndTime.Day(DATE_F))
                 D_REPLY = CDate(GridDoc(i, getColNumberByName(ts, tsColumnsCount, "DATE_UV")))
                 REPLY_TIME = CStr(GridDoc(i, getColNumberByName(ts, tsColumnsCount, "TIME_UV")))
-                D_REPLY = New Date(Year(D_REPLY), Month(D_REPLY), Day(D_REPLY), CInt(REPLY_TIME.ToString.Trim.Substring(0, 2)), _
+                D_REPLY = New Date(Year(D_REPLY), Month(D_REPLY), DateAndTime.Day(D_REPLY), CInt(REPLY_TIME.ToString.Trim.Substring(0, 2)), _
                                       CInt(REPLY_TIME.ToString.Trim.Substring(3, 2)), CInt(REPLY_TIME.ToString.Trim.Substring(6, 2)))
                 ' The database record is written before the file is moved or deleted, so a later
                 ' file error leaves the result already stored.
