@@ -64,7 +64,7 @@ Partial Class Frm4512U_ESKR_ARJ_KVIT
     Friend WithEvents GbADDForce As System.Windows.Forms.GroupBox
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
-        Dim resources As System.Resources.ComponentResourceManager = New System.Resources.ComponentResourceManager(GetType(Frm4512U_ESKR_ARJ_KVIT))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Frm4512U_ESKR_ARJ_KVIT))
         Me.btnSaveKvitok = New System.Windows.Forms.Button()
         Me.btnClose = New System.Windows.Forms.Button()
         Me.GbContent = New System.Windows.Forms.GroupBox()
