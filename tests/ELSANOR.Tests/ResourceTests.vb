@@ -17,21 +17,26 @@ Public Class ResourceTests
     End Function
 
     ' Every form the program builds finds its own .resources: a missing manifest throws in
-    ' InitializeComponent. Other failures (platform, database) are not this test's concern.
+    ' InitializeComponent. Other failures (platform, database) are not this test's concern; a
+    ' message box a constructor raises is closed by the timer.
     <Fact>
     Public Sub EveryFormFindsItsResources()
         Dim missing As New List(Of String)
         Dim forms = Program.GetTypes().Where(Function(t) GetType(Form).IsAssignableFrom(t) AndAlso Not t.IsAbstract AndAlso t.GetConstructor(Type.EmptyTypes) IsNot Nothing).ToList()
         Assert.NotEmpty(forms)
-        For Each t In forms
-            Try
-                Using f = CType(Activator.CreateInstance(t), Form)
-                End Using
-            Catch ex As Exception
-                Dim m = MissingResource(ex)
-                If m IsNot Nothing Then missing.Add(t.Name & ": " & m.Message)
-            End Try
-        Next
+        Using closer As New Timer With {.Interval = 1000}
+            AddHandler closer.Tick, Sub() Application.OpenForms.Cast(Of Form).ToList().ForEach(Sub(f) f.Close())
+            closer.Start()
+            For Each t In forms
+                Try
+                    Using f = CType(Activator.CreateInstance(t), Form)
+                    End Using
+                Catch ex As Exception
+                    Dim m = MissingResource(ex)
+                    If m IsNot Nothing Then missing.Add(t.Name & ": " & m.Message)
+                End Try
+            Next
+        End Using
         Assert.Empty(missing)
     End Sub
 
