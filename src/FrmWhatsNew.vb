@@ -1,10 +1,6 @@
 Imports System.Runtime.InteropServices
 Public Class FrmWhatsNew
 
-    <DllImport("user32", EntryPoint:="HideCaret")>
-    Private Shared Function HideCaret(hWnd As IntPtr) As Integer
-    End Function
-
     Private Sub frmWhatsNew_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         tbWhatsNew.Text = My.Resources.WHATS_NEW
 
