@@ -1,0 +1,38 @@
+Option Strict Off
+Option Explicit On
+
+' Report class of the layout MOTCH664_010124.rpt, which is not in the sources.
+Public Class MOTCH664_010124
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+    
+    Public Sub New()
+        MyBase.New
+    End Sub
+    
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "MOTCH664_010124.rpt"
+        End Get
+        Set
+            'Do nothing
+        End Set
+    End Property
+    
+    Public Overrides Property NewGenerator() As Boolean
+        Get
+            Return true
+        End Get
+        Set
+            'Do nothing
+        End Set
+    End Property
+    
+    Public Overrides Property FullResourceName() As String
+        Get
+            Return "ELSANOR.MOTCH664_010124.rpt"
+        End Get
+        Set
+            'Do nothing
+        End Set
+    End Property
+End Class

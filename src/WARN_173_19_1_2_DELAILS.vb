@@ -1,0 +1,38 @@
+Option Strict Off
+Option Explicit On
+
+' Report class of the layout WARN_173_19_1_2_DELAILS.rpt, which is not in the sources.
+Public Class WARN_173_19_1_2_DELAILS
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+    
+    Public Sub New()
+        MyBase.New
+    End Sub
+    
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "WARN_173_19_1_2_DELAILS.rpt"
+        End Get
+        Set
+            'Do nothing
+        End Set
+    End Property
+    
+    Public Overrides Property NewGenerator() As Boolean
+        Get
+            Return true
+        End Get
+        Set
+            'Do nothing
+        End Set
+    End Property
+    
+    Public Overrides Property FullResourceName() As String
+        Get
+            Return "ELSANOR.WARN_173_19_1_2_DELAILS.rpt"
+        End Get
+        Set
+            'Do nothing
+        End Set
+    End Property
+End Class
