@@ -321,7 +321,7 @@ Partial Public Class FrmReportViewer
         ' Section8 exists for suppression only in layouts from 01.01.2012 on, and it is hidden
         ' when VisibleRII is False.
         If Common.FormatDateForEqual(sDate) >= Common.FormatDateForEqual("01.01.2012") Then
-            objMOTCHET.Section8.SectionFormat.EnableSuppress = Not VisibleRII
+            CObj(objMOTCHET).Section8.SectionFormat.EnableSuppress = Not VisibleRII
         End If
 
 

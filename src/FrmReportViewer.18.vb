@@ -71,19 +71,19 @@ Partial Public Class FrmReportViewer
                 End If
 
                 If blnPrint_Podpis_PS Then
-                    Report.Section6.SectionFormat.EnableSuppress = False
-                    Report.Section19.SectionFormat.EnableSuppress = False
+                    CObj(Report).Section6.SectionFormat.EnableSuppress = False
+                    CObj(Report).Section19.SectionFormat.EnableSuppress = False
                 Else
-                    Report.Section6.SectionFormat.EnableSuppress = True
-                    Report.Section19.SectionFormat.EnableSuppress = True
+                    CObj(Report).Section6.SectionFormat.EnableSuppress = True
+                    CObj(Report).Section19.SectionFormat.EnableSuppress = True
                 End If
                 ' This block runs after the signature block, so Section19 stays suppressed when
                 ' item 9 is hidden, even if blnPrint_Podpis_PS asked to show it.
                 If Not blnPrint_119 Then
-                    Report.Section17.SectionFormat.EnableSuppress = True
-                    Report.Section22.SectionFormat.EnableSuppress = True
-                    Report.Section24.SectionFormat.EnableSuppress = True
-                    Report.Section19.SectionFormat.EnableSuppress = True
+                    CObj(Report).Section17.SectionFormat.EnableSuppress = True
+                    CObj(Report).Section22.SectionFormat.EnableSuppress = True
+                    CObj(Report).Section24.SectionFormat.EnableSuppress = True
+                    CObj(Report).Section19.SectionFormat.EnableSuppress = True
                 End If
 
             End If

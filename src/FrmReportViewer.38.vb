@@ -212,28 +212,28 @@ Partial Public Class FrmReportViewer
                     Case "4010"
                         ' This loop only clears suppression. A section whose column is not ticked
                         ' keeps the suppression set in the report file.
-                        Report.Section4.SectionFormat.EnableSuppress = False
+                        CObj(Report).Section4.SectionFormat.EnableSuppress = False
                         '4020
                     Case "4020"
-                        Report.Section7.SectionFormat.EnableSuppress = False
+                        CObj(Report).Section7.SectionFormat.EnableSuppress = False
                         '4030
                     Case "4030"
-                        Report.Section8.SectionFormat.EnableSuppress = False
+                        CObj(Report).Section8.SectionFormat.EnableSuppress = False
                         '4040
                     Case "4040"
-                        Report.Section10.SectionFormat.EnableSuppress = False
+                        CObj(Report).Section10.SectionFormat.EnableSuppress = False
                         '4050
                     Case "4050"
-                        Report.Section12.SectionFormat.EnableSuppress = False
+                        CObj(Report).Section12.SectionFormat.EnableSuppress = False
                         '4060
                     Case "4060"
-                        Report.Section14.SectionFormat.EnableSuppress = False
+                        CObj(Report).Section14.SectionFormat.EnableSuppress = False
                         '4061
                     Case "4061"
-                        Report.Section16.SectionFormat.EnableSuppress = False
+                        CObj(Report).Section16.SectionFormat.EnableSuppress = False
                         '4070
                     Case "4070"
-                        Report.Section23.SectionFormat.EnableSuppress = False
+                        CObj(Report).Section23.SectionFormat.EnableSuppress = False
                 End Select
             End If
         Next
@@ -324,10 +324,10 @@ Partial Public Class FrmReportViewer
                     Case "3100"
                         ' The Section numbers are tied to this report's layout, so Section4 here
                         ' is not the same section as Section4 in the 4xxx report.
-                        Report.Section4.SectionFormat.EnableSuppress = False
+                        CObj(Report).Section4.SectionFormat.EnableSuppress = False
                         '3200
                     Case "3200"
-                        Report.Section7.SectionFormat.EnableSuppress = False
+                        CObj(Report).Section7.SectionFormat.EnableSuppress = False
                 End Select
             End If
         Next
