@@ -1,7 +1,7 @@
 ' Stands in for Crystal Reports' rendering: with no layout to lay out, a report's content is what
 ' the program handed it, shown as plain text (viewer, printer, Word/PDF files) or as a workbook
-' (Excel files, through ClosedXML). Word files are written through DocumentFormat.OpenXml; PDF
-' files hold the plain text, since no PDF writer is part of this stand-in.
+' (Excel files, through ClosedXML). Word files are written through DocumentFormat.OpenXml, PDF
+' files through PDFsharp (with the font that package ships).
 Imports System.Drawing.Printing
 Imports System.Globalization
 Imports System.Text
@@ -77,7 +77,7 @@ Namespace CrystalDecisions
                 Case ExportFormatType.WordForWindows
                     ExportWord(report, fileName)
                 Case ExportFormatType.PortableDocFormat
-                    File.WriteAllText(fileName, ToText(report), Encoding.UTF8)
+                    ExportPdf(report, fileName)
                 Case Else
                     Throw New ArgumentException("Unsupported export format: " & CInt(formatType))
             End Select
@@ -167,6 +167,63 @@ Namespace CrystalDecisions
         Private Function Row(cells As IEnumerable(Of String)) As W.TableRow
             Return New W.TableRow(cells.Select(Function(c) New W.TableCell(Para(c))))
         End Function
+
+        ''' <summary>Lines of text, and each table in columns as wide as their widest entry (scaled to fit the page).</summary>
+        Private Sub ExportPdf(report As ReportDocument, fileName As String)
+            If PdfSharp.Fonts.GlobalFontSettings.FontResolver Is Nothing Then
+                PdfSharp.Fonts.GlobalFontSettings.FontResolver = New PdfSharp.Snippets.Font.FailsafeFontResolver()
+            End If
+            Const Margin As Double = 30, Size As Double = 8
+            Dim doc As New PdfSharp.Pdf.PdfDocument()
+            Dim g As PdfSharp.Drawing.XGraphics = Nothing
+            Dim y As Double = 0, width As Double = 0, height As Double = 0
+            Dim NewPage = Sub()
+                              If g IsNot Nothing Then g.Dispose()
+                              Dim page = doc.AddPage()
+                              page.Orientation = PdfSharp.PageOrientation.Landscape
+                              g = PdfSharp.Drawing.XGraphics.FromPdfPage(page)
+                              width = page.Width.Point - 2 * Margin
+                              height = page.Height.Point - Margin
+                              y = Margin
+                          End Sub
+            Dim DrawRow = Sub(cells As IList(Of String), xs As IList(Of Double), font As PdfSharp.Drawing.XFont)
+                              Dim lh = font.GetHeight()
+                              If y + lh > height Then NewPage()
+                              For i = 0 To cells.Count - 1
+                                  g.DrawString(cells(i), font, PdfSharp.Drawing.XBrushes.Black, Margin + xs(i), y + lh, PdfSharp.Drawing.XStringFormats.BaseLineLeft)
+                              Next
+                              y += lh
+                          End Sub
+            NewPage()
+            Dim textFont As New PdfSharp.Drawing.XFont("Segoe WP", Size)
+            Dim one As IList(Of Double) = {0.0}
+            For Each part In Parts(report)
+                DrawRow({part.Name}, one, textFont)
+                For Each l In Lines(part)
+                    DrawRow({l.Key & " = " & l.Value}, one, textFont)
+                Next
+                For Each t As DataTable In part.Tables
+                    DrawRow({t.TableName & " (" & t.Rows.Count & ")"}, one, textFont)
+                    Dim rows As New List(Of IList(Of String)) From {t.Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName).ToList()}
+                    rows.AddRange(t.Rows.Cast(Of DataRow).Select(Function(r) CType(r.ItemArray.Select(Function(v) Cell(v)).ToList(), IList(Of String))))
+                    Dim widths = Enumerable.Range(0, t.Columns.Count).Select(Function(c) rows.Max(Function(r) g.MeasureString(r(c), textFont).Width) + Size).ToList()
+                    Dim scale = Math.Min(1.0, width / Math.Max(1.0, widths.Sum()))
+                    Dim font As New PdfSharp.Drawing.XFont("Segoe WP", Size * scale)
+                    Dim xs As New List(Of Double)
+                    Dim x As Double = 0
+                    For Each cw In widths
+                        xs.Add(x)
+                        x += cw * scale
+                    Next
+                    For Each r In rows
+                        DrawRow(r, xs, font)
+                    Next
+                Next
+                DrawRow({""}, one, textFont)
+            Next
+            g.Dispose()
+            doc.Save(fileName)
+        End Sub
 
         ''' <summary>Prints the text of the report on the default printer, pages startPage to endPage.</summary>
         Friend Sub Print(report As ReportDocument, copies As Integer, collated As Boolean, startPage As Integer, endPage As Integer)
