@@ -135,6 +135,19 @@ Namespace CrystalDecisions.CrystalReports.Engine
     Public Class ReportClass
         Inherits ReportDocument
 
+        ''' <summary>
+        ''' A typed class reaches its layout's parameter fields by position through its
+        ''' Parameter_NAME properties: those fields take the NAME, as the layout would give them.
+        ''' </summary>
+        Public Sub New()
+            For Each p In Me.GetType().GetProperties()
+                If p.Name.StartsWith("Parameter_") AndAlso GetType(IParameterField).IsAssignableFrom(p.PropertyType) AndAlso p.GetIndexParameters().Length = 0 Then
+                    Dim field = TryCast(p.GetValue(Me, Nothing), ParameterFieldDefinition)
+                    If field IsNot Nothing AndAlso field.Name.Length = 0 Then field.Name = p.Name.Substring("Parameter_".Length)
+                End If
+            Next
+        End Sub
+
         Public Overridable Property ResourceName As String = ""
         Public Overridable Property NewGenerator As Boolean
         Public Overridable Property FullResourceName As String = ""
@@ -181,17 +194,21 @@ Namespace CrystalDecisions.CrystalReports.Engine
     Public Class ParameterFieldDefinition
         Implements IParameterField
 
-        Private ReadOnly _name As String
         Private ReadOnly _values As New ParameterValues()
 
         Friend Sub New(name As String)
-            _name = name
+            Me.Name = name
         End Sub
 
-        Public ReadOnly Property Name As String Implements IParameterField.Name
+        Private _name As String
+
+        Public Property Name As String Implements IParameterField.Name
             Get
                 Return _name
             End Get
+            Friend Set(value As String)
+                _name = value
+            End Set
         End Property
 
         Public ReadOnly Property CurrentValues As ParameterValues
