@@ -9,9 +9,9 @@ Namespace My
     Friend Module MySettingsProperty
         
         <Global.System.ComponentModel.Design.HelpKeywordAttribute("My.Settings")>  _
-        Friend ReadOnly Property Settings() As Global.ELSANOR.Settings
+        Friend ReadOnly Property Settings() As Global.ELSANOR.My.MySettings
             Get
-                Return Global.ELSANOR.Settings.Default
+                Return Global.ELSANOR.My.MySettings.Default
             End Get
         End Property
     End Module

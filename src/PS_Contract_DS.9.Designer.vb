@@ -1,0 +1,2314 @@
+Option Strict Off
+Option Explicit On
+
+Partial Public Class PS_Contract_DS
+    Inherits Global.System.Data.DataSet
+    
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+    Public Delegate Sub PS_SELECT_PRINTRowChangeEventHandler(ByVal sender As Object, ByVal e As PS_SELECT_PRINTRowChangeEvent)
+    
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+    Public Delegate Sub IN_PART_SELECT_BY_PSRowChangeEventHandler(ByVal sender As Object, ByVal e As IN_PART_SELECT_BY_PSRowChangeEvent)
+    
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+    Public Delegate Sub RAZRESH_SELECTRowChangeEventHandler(ByVal sender As Object, ByVal e As RAZRESH_SELECTRowChangeEvent)
+    
+    Partial Public Class PS_SELECT_PRINTDataTable
+        Inherits Global.System.Data.TypedTableBase(Of PS_SELECT_PRINTRow)
+        
+        Private columnNAMEB As Global.System.Data.DataColumn
+        
+        Private columnNAMEB_S As Global.System.Data.DataColumn
+        
+        Private columnBANK_ID As Global.System.Data.DataColumn
+        
+        Private columnRESIDENT_ID As Global.System.Data.DataColumn
+        
+        Private columnPS_ID As Global.System.Data.DataColumn
+        
+        Private columnN_PS As Global.System.Data.DataColumn
+        
+        Private columnDKOR As Global.System.Data.DataColumn
+        
+        Private columnN_PS_OLD As Global.System.Data.DataColumn
+        
+        Private columnN_PS_DR As Global.System.Data.DataColumn
+        
+        Private columnD_CLOSE As Global.System.Data.DataColumn
+        
+        Private columnO_CLOSE As Global.System.Data.DataColumn
+        
+        Private columnF2_R61_G1___F2_R8_1_G1 As Global.System.Data.DataColumn
+        
+        Private columnF2_R61_G2___F2_R8_1_G2 As Global.System.Data.DataColumn
+        
+        Private columnF2_R61_G3___F2_R8_1_G3 As Global.System.Data.DataColumn
+        
+        Private columnF2_R61_G4___F2_R8_1_G4 As Global.System.Data.DataColumn
+        
+        Private columnF2_R62_G1___F2_R8_3_G1 As Global.System.Data.DataColumn
+        
+        Private columnF2_R62_G2___F2_R8_3_G2 As Global.System.Data.DataColumn
+        
+        Private columnF2_R63_USL As Global.System.Data.DataColumn
+        
+        Private columnF2_R64_USL As Global.System.Data.DataColumn
+        
+        Private columnF2_R65_MFK As Global.System.Data.DataColumn
+        
+        Private columnF2_R65_EBRR As Global.System.Data.DataColumn
+        
+        Private columnF2_R65_MB As Global.System.Data.DataColumn
+        
+        Private columnF2_R65_DMFO As Global.System.Data.DataColumn
+        
+        Private columnF2_R65_KRED As Global.System.Data.DataColumn
+        
+        Private columnF2_R66_INVEST___F2_R9_3_INVEST As Global.System.Data.DataColumn
+        
+        Private columnF2_R67_SUM___F2_R9_4_SUM As Global.System.Data.DataColumn
+        
+        Private columnUPOLNOMR_ID1 As Global.System.Data.DataColumn
+        
+        Private columnD_UPOLNOMR1 As Global.System.Data.DataColumn
+        
+        Private columnUPOLNOMR_ID2 As Global.System.Data.DataColumn
+        
+        Private columnD_UPOLNOMR2 As Global.System.Data.DataColumn
+        
+        Private columnUPOLNOMB_ID As Global.System.Data.DataColumn
+        
+        Private columnD_UPOLNOMB As Global.System.Data.DataColumn
+        
+        Private columnDEL_FLAG As Global.System.Data.DataColumn
+        
+        Private columnPRIM As Global.System.Data.DataColumn
+        
+        Private columnD_PS As Global.System.Data.DataColumn
+        
+        Private columnF1_R61_USL As Global.System.Data.DataColumn
+        
+        Private columnF1_R62_SROK As Global.System.Data.DataColumn
+        
+        Private columnF1_R63_D_LIST2 As Global.System.Data.DataColumn
+        
+        Private columnD_LOAD As Global.System.Data.DataColumn
+        
+        Private columnD_AUTHORISE As Global.System.Data.DataColumn
+        
+        Private columnNAMER As Global.System.Data.DataColumn
+        
+        Private columnINN As Global.System.Data.DataColumn
+        
+        Private columnKPP As Global.System.Data.DataColumn
+        
+        Private columnOGRN As Global.System.Data.DataColumn
+        
+        Private columnDGR As Global.System.Data.DataColumn
+        
+        Private columnSUB As Global.System.Data.DataColumn
+        
+        Private columnREGION As Global.System.Data.DataColumn
+        
+        Private columnCITY As Global.System.Data.DataColumn
+        
+        Private columnPUNKT As Global.System.Data.DataColumn
+        
+        Private columnSTREET As Global.System.Data.DataColumn
+        
+        Private columnHOUSE As Global.System.Data.DataColumn
+        
+        Private columnKORPUS As Global.System.Data.DataColumn
+        
+        Private columnOFFICE As Global.System.Data.DataColumn
+        
+        Private columnVID_USLUG As Global.System.Data.DataColumn
+        
+        Private columnMIGRATE_SURROGAT_P As Global.System.Data.DataColumn
+        
+        Private columnMIGRATE_SURROGAT_K As Global.System.Data.DataColumn
+        
+        Private columnUNI_ID As Global.System.Data.DataColumn
+        
+        Private columnEVENTKOR As Global.System.Data.DataColumn
+        
+        Private columnD_CLOSE_DR As Global.System.Data.DataColumn
+        
+        Private columnSALDO_SUMK_DR As Global.System.Data.DataColumn
+        
+        Private columnSALDO_VALK_DR As Global.System.Data.DataColumn
+        
+        Private columnD_PRED As Global.System.Data.DataColumn
+        
+        Private columnD_UNLOAD_SELNEZO As Global.System.Data.DataColumn
+        
+        Private columnDOG_ID As Global.System.Data.DataColumn
+        
+        Private columnDOG_NPP As Global.System.Data.DataColumn
+        
+        Private columnF2_R62_G3_DATE___F2_R8_3_G3_DATE As Global.System.Data.DataColumn
+        
+        Private columnPR_CLOSE As Global.System.Data.DataColumn
+        
+        Private columnD_REC_SEND_FTS As Global.System.Data.DataColumn
+        
+        Private columnPRIM_REC_SEND_FTS As Global.System.Data.DataColumn
+        
+        Private columnTYPE_DOC_PRED As Global.System.Data.DataColumn
+        
+        Private columnDATE_DOC_PRED As Global.System.Data.DataColumn
+        
+        Private columnTYPE_PS_NAPRAV As Global.System.Data.DataColumn
+        
+        Private columnDATE_PS_NAPRAV As Global.System.Data.DataColumn
+        
+        Private columnF2_R8_2 As Global.System.Data.DataColumn
+        
+        Private columnF2_R9_1_1 As Global.System.Data.DataColumn
+        
+        Private columnF2_R9_1_2 As Global.System.Data.DataColumn
+        
+        Private columnD_OFORM_PEREVOD As Global.System.Data.DataColumn
+        
+        Private columnF1_VBK_R7_2_1_PRIZ As Global.System.Data.DataColumn
+        
+        Private columnF1_VBK_R7_2_2_DAYS As Global.System.Data.DataColumn
+        
+        Private columnNAMEB_OFORM As Global.System.Data.DataColumn
+        
+        Private columnPRIZ_138 As Global.System.Data.DataColumn
+        
+        Private columnN_RAZR As Global.System.Data.DataColumn
+        
+        Private columnD_RAZR As Global.System.Data.DataColumn
+        
+        Private columnVALK_RAZR As Global.System.Data.DataColumn
+        
+        Private columnSUMK_RAZR As Global.System.Data.DataColumn
+        
+        Private columnD_END_RAZR As Global.System.Data.DataColumn
+        
+        Private columnSRC_LOAD As Global.System.Data.DataColumn
+        
+        Private columnPRIZ_NOT_USE As Global.System.Data.DataColumn
+        
+        Private columnD_PRED_PROJECT_DOG As Global.System.Data.DataColumn
+        
+        Private columnD_PRED_SIGNED_DOG As Global.System.Data.DataColumn
+        
+        Private columnTYPE_LOAD As Global.System.Data.DataColumn
+        
+        Private columnU_ISB_ID As Global.System.Data.DataColumn
+        
+        Private columnPR_SALDO As Global.System.Data.DataColumn
+        
+        Private columnP_NAMER As Global.System.Data.DataColumn
+        
+        Private columnP_SUB As Global.System.Data.DataColumn
+        
+        Private columnP_REGION As Global.System.Data.DataColumn
+        
+        Private columnP_CITY As Global.System.Data.DataColumn
+        
+        Private columnP_PUNKT As Global.System.Data.DataColumn
+        
+        Private columnP_STREET As Global.System.Data.DataColumn
+        
+        Private columnP_HOUSE As Global.System.Data.DataColumn
+        
+        Private columnP_KORPUS As Global.System.Data.DataColumn
+        
+        Private columnP_OFFICE As Global.System.Data.DataColumn
+        
+        Private columnP_OGRN As Global.System.Data.DataColumn
+        
+        Private columnP_DGR As Global.System.Data.DataColumn
+        
+        Private columnP_INN As Global.System.Data.DataColumn
+        
+        Private columnP_KPP As Global.System.Data.DataColumn
+        
+        Private columnP_DOCUMENT_NUMBER As Global.System.Data.DataColumn
+        
+        Private columnP_DOCUMENT_DATE As Global.System.Data.DataColumn
+        
+        Private columnF1_7_2_KOD_DAYS As Global.System.Data.DataColumn
+        
+        Private columnMIGRATE_NOMER_IZM As Global.System.Data.DataColumn
+        
+        Private columnP_PRIZ_CREDITOR As Global.System.Data.DataColumn
+        
+        Private columnBANK_ID1 As Global.System.Data.DataColumn
+        
+        Private columnRESIDENT_ID1 As Global.System.Data.DataColumn
+        
+        Private columnDOG_ID1 As Global.System.Data.DataColumn
+        
+        Private columnDOG_NPP1 As Global.System.Data.DataColumn
+        
+        Private columnPARTNER_ID As Global.System.Data.DataColumn
+        
+        Private columnIN_PART_BANK_ID As Global.System.Data.DataColumn
+        
+        Private columnVID_KONTR As Global.System.Data.DataColumn
+        
+        Private columnN_KONTR As Global.System.Data.DataColumn
+        
+        Private columnD_KONTR As Global.System.Data.DataColumn
+        
+        Private columnN_DOPSOGL As Global.System.Data.DataColumn
+        
+        Private columnD_DOPSOGL As Global.System.Data.DataColumn
+        
+        Private columnKVALK As Global.System.Data.DataColumn
+        
+        Private columnSUMK As Global.System.Data.DataColumn
+        
+        Private columnD_BEGIN As Global.System.Data.DataColumn
+        
+        Private columnD_END As Global.System.Data.DataColumn
+        
+        Private columnR3_G7 As Global.System.Data.DataColumn
+        
+        Private columnF1_R3_G8 As Global.System.Data.DataColumn
+        
+        Private columnF1_R3_G9 As Global.System.Data.DataColumn
+        
+        Private columnF1_R3_G10 As Global.System.Data.DataColumn
+        
+        Private columnF2_R3_G8 As Global.System.Data.DataColumn
+        
+        Private columnF2_R3_G9 As Global.System.Data.DataColumn
+        
+        Private columnF2_R3_G10___F2_R3_1_G9 As Global.System.Data.DataColumn
+        
+        Private columnVID_USLUG1 As Global.System.Data.DataColumn
+        
+        Private columnKONTR_SROK As Global.System.Data.DataColumn
+        
+        Private columnPRIM1 As Global.System.Data.DataColumn
+        
+        Private columnPRIM_PREDMET As Global.System.Data.DataColumn
+        
+        Private columnPRIM_FIO_OTV As Global.System.Data.DataColumn
+        
+        Private columnD_LOAD1 As Global.System.Data.DataColumn
+        
+        Private columnD_UNLOAD_SELNEZO1 As Global.System.Data.DataColumn
+        
+        Private columnCHECK_321P As Global.System.Data.DataColumn
+        
+        Private columnUNI_ID1 As Global.System.Data.DataColumn
+        
+        Private columnDKOR1 As Global.System.Data.DataColumn
+        
+        Private columnMIGRATE_SURROGAT_P1 As Global.System.Data.DataColumn
+        
+        Private columnMIGRATE_SURROGAT_K1 As Global.System.Data.DataColumn
+        
+        Private columnDEL_FLAG1 As Global.System.Data.DataColumn
+        
+        Private columnPR_CLOSE1 As Global.System.Data.DataColumn
+        
+        Private columnU_ISB_ID1 As Global.System.Data.DataColumn
+        
+        Private columnD_AUTHORISE1 As Global.System.Data.DataColumn
+        
+        Private columnPRIZ_PROLONG As Global.System.Data.DataColumn
+        
+        Private columnCOMMON_GUID As Global.System.Data.DataColumn
+        
+        Private columnD_BEGIN_FIRST As Global.System.Data.DataColumn
+        
+        Private columnNAMEV As Global.System.Data.DataColumn
+        
+        Private columnFIO As Global.System.Data.DataColumn
+        
+        Private columnDOL As Global.System.Data.DataColumn
+        
+        Private columnFIO_1 As Global.System.Data.DataColumn
+        
+        Private columnDOL_1 As Global.System.Data.DataColumn
+        
+        Private columnFIO_2 As Global.System.Data.DataColumn
+        
+        Private columnDOL_2 As Global.System.Data.DataColumn
+        
+        Private columnTELEX As Global.System.Data.DataColumn
+        
+        Private columnP_PRIZ_CREDITOR_PRINT As Global.System.Data.DataColumn
+        
+        Private columnP_NAMER_PRINT As Global.System.Data.DataColumn
+        
+        Private columnP_SUB_PRINT As Global.System.Data.DataColumn
+        
+        Private columnP_REGION_PRINT As Global.System.Data.DataColumn
+        
+        Private columnP_CITY_PRINT As Global.System.Data.DataColumn
+        
+        Private columnP_PUNKT_PRINT As Global.System.Data.DataColumn
+        
+        Private columnP_STREET_PRINT As Global.System.Data.DataColumn
+        
+        Private columnP_HOUSE_PRINT As Global.System.Data.DataColumn
+        
+        Private columnP_KORPUS_PRINT As Global.System.Data.DataColumn
+        
+        Private columnP_OFFICE_PRINT As Global.System.Data.DataColumn
+        
+        Private columnP_OGRN_PRINT As Global.System.Data.DataColumn
+        
+        Private columnP_DGR_PRINT As Global.System.Data.DataColumn
+        
+        Private columnP_INN_PRINT As Global.System.Data.DataColumn
+        
+        Private columnP_KPP_PRINT As Global.System.Data.DataColumn
+        
+        Private columnP_DOCUMENT_NUMBER_PRINT As Global.System.Data.DataColumn
+        
+        Private columnP_DOCUMENT_DATE_PRINT As Global.System.Data.DataColumn
+        
+        Private column_SUB As Global.System.Data.DataColumn
+        
+        Private column_REGION As Global.System.Data.DataColumn
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Sub New()
+            MyBase.New
+            Me.TableName = "PS_SELECT_PRINT"
+            Me.BeginInit
+            Me.InitClass
+            Me.EndInit
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Friend Sub New(ByVal table As Global.System.Data.DataTable)
+            MyBase.New
+            Me.TableName = table.TableName
+            If (table.CaseSensitive <> table.DataSet.CaseSensitive) Then
+                Me.CaseSensitive = table.CaseSensitive
+            End If
+            If (table.Locale.ToString <> table.DataSet.Locale.ToString) Then
+                Me.Locale = table.Locale
+            End If
+            If (table.Namespace <> table.DataSet.Namespace) Then
+                Me.Namespace = table.Namespace
+            End If
+            Me.Prefix = table.Prefix
+            Me.MinimumCapacity = table.MinimumCapacity
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property NAMEBColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnNAMEB
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property NAMEB_SColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnNAMEB_S
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property BANK_IDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnBANK_ID
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property RESIDENT_IDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnRESIDENT_ID
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property PS_IDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnPS_ID
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property N_PSColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnN_PS
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property DKORColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDKOR
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property N_PS_OLDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnN_PS_OLD
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property N_PS_DRColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnN_PS_DR
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property D_CLOSEColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnD_CLOSE
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property O_CLOSEColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnO_CLOSE
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property F2_R61_G1___F2_R8_1_G1Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnF2_R61_G1___F2_R8_1_G1
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property F2_R61_G2___F2_R8_1_G2Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnF2_R61_G2___F2_R8_1_G2
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property F2_R61_G3___F2_R8_1_G3Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnF2_R61_G3___F2_R8_1_G3
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property F2_R61_G4___F2_R8_1_G4Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnF2_R61_G4___F2_R8_1_G4
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property F2_R62_G1___F2_R8_3_G1Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnF2_R62_G1___F2_R8_3_G1
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property F2_R62_G2___F2_R8_3_G2Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnF2_R62_G2___F2_R8_3_G2
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property F2_R63_USLColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnF2_R63_USL
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property F2_R64_USLColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnF2_R64_USL
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property F2_R65_MFKColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnF2_R65_MFK
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property F2_R65_EBRRColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnF2_R65_EBRR
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property F2_R65_MBColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnF2_R65_MB
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property F2_R65_DMFOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnF2_R65_DMFO
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property F2_R65_KREDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnF2_R65_KRED
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property F2_R66_INVEST___F2_R9_3_INVESTColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnF2_R66_INVEST___F2_R9_3_INVEST
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property F2_R67_SUM___F2_R9_4_SUMColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnF2_R67_SUM___F2_R9_4_SUM
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property UPOLNOMR_ID1Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnUPOLNOMR_ID1
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property D_UPOLNOMR1Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnD_UPOLNOMR1
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property UPOLNOMR_ID2Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnUPOLNOMR_ID2
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property D_UPOLNOMR2Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnD_UPOLNOMR2
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property UPOLNOMB_IDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnUPOLNOMB_ID
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property D_UPOLNOMBColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnD_UPOLNOMB
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property DEL_FLAGColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDEL_FLAG
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property PRIMColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnPRIM
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property D_PSColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnD_PS
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property F1_R61_USLColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnF1_R61_USL
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property F1_R62_SROKColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnF1_R62_SROK
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property F1_R63_D_LIST2Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnF1_R63_D_LIST2
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property D_LOADColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnD_LOAD
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property D_AUTHORISEColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnD_AUTHORISE
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property NAMERColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnNAMER
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property INNColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnINN
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property KPPColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnKPP
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property OGRNColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnOGRN
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property DGRColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDGR
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property SUBColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnSUB
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property REGIONColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnREGION
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property CITYColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCITY
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property PUNKTColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnPUNKT
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property STREETColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnSTREET
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property HOUSEColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnHOUSE
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property KORPUSColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnKORPUS
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property OFFICEColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnOFFICE
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property VID_USLUGColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnVID_USLUG
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property MIGRATE_SURROGAT_PColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnMIGRATE_SURROGAT_P
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property MIGRATE_SURROGAT_KColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnMIGRATE_SURROGAT_K
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property UNI_IDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnUNI_ID
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property EVENTKORColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnEVENTKOR
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property D_CLOSE_DRColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnD_CLOSE_DR
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property SALDO_SUMK_DRColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnSALDO_SUMK_DR
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property SALDO_VALK_DRColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnSALDO_VALK_DR
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property D_PREDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnD_PRED
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property D_UNLOAD_SELNEZOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnD_UNLOAD_SELNEZO
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property DOG_IDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDOG_ID
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property DOG_NPPColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDOG_NPP
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property F2_R62_G3_DATE___F2_R8_3_G3_DATEColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnF2_R62_G3_DATE___F2_R8_3_G3_DATE
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property PR_CLOSEColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnPR_CLOSE
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property D_REC_SEND_FTSColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnD_REC_SEND_FTS
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property PRIM_REC_SEND_FTSColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnPRIM_REC_SEND_FTS
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property TYPE_DOC_PREDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnTYPE_DOC_PRED
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property DATE_DOC_PREDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDATE_DOC_PRED
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property TYPE_PS_NAPRAVColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnTYPE_PS_NAPRAV
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property DATE_PS_NAPRAVColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDATE_PS_NAPRAV
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property F2_R8_2Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnF2_R8_2
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property F2_R9_1_1Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnF2_R9_1_1
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property F2_R9_1_2Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnF2_R9_1_2
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property D_OFORM_PEREVODColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnD_OFORM_PEREVOD
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property F1_VBK_R7_2_1_PRIZColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnF1_VBK_R7_2_1_PRIZ
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property F1_VBK_R7_2_2_DAYSColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnF1_VBK_R7_2_2_DAYS
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property NAMEB_OFORMColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnNAMEB_OFORM
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property PRIZ_138Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnPRIZ_138
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property N_RAZRColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnN_RAZR
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property D_RAZRColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnD_RAZR
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property VALK_RAZRColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnVALK_RAZR
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property SUMK_RAZRColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnSUMK_RAZR
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property D_END_RAZRColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnD_END_RAZR
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property SRC_LOADColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnSRC_LOAD
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property PRIZ_NOT_USEColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnPRIZ_NOT_USE
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property D_PRED_PROJECT_DOGColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnD_PRED_PROJECT_DOG
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property D_PRED_SIGNED_DOGColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnD_PRED_SIGNED_DOG
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property TYPE_LOADColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnTYPE_LOAD
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property PARTNER_IDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnPARTNER_ID
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property D_ENDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnD_END
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property F2_R3_G9Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnF2_R3_G9
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property F2_R3_G10___F2_R3_1_G9Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnF2_R3_G10___F2_R3_1_G9
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property VID_USLUG1Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnVID_USLUG1
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property KONTR_SROKColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnKONTR_SROK
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property PRIM1Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnPRIM1
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property PRIM_PREDMETColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnPRIM_PREDMET
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property PRIM_FIO_OTVColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnPRIM_FIO_OTV
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property D_LOAD1Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnD_LOAD1
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property D_UNLOAD_SELNEZO1Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnD_UNLOAD_SELNEZO1
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property CHECK_321PColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCHECK_321P
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property UNI_ID1Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnUNI_ID1
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property DKOR1Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDKOR1
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property MIGRATE_SURROGAT_P1Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnMIGRATE_SURROGAT_P1
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property MIGRATE_SURROGAT_K1Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnMIGRATE_SURROGAT_K1
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property DEL_FLAG1Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDEL_FLAG1
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property PR_CLOSE1Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnPR_CLOSE1
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property U_ISB_ID1Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnU_ISB_ID1
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property D_AUTHORISE1Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnD_AUTHORISE1
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property PRIZ_PROLONGColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnPRIZ_PROLONG
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property COMMON_GUIDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCOMMON_GUID
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property D_BEGIN_FIRSTColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnD_BEGIN_FIRST
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property NAMEVColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnNAMEV
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property FIOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnFIO
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property DOLColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDOL
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property FIO_1Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnFIO_1
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property DOL_1Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDOL_1
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property FIO_2Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnFIO_2
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property DOL_2Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDOL_2
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property TELEXColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnTELEX
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property P_PRIZ_CREDITOR_PRINTColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnP_PRIZ_CREDITOR_PRINT
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property P_NAMER_PRINTColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnP_NAMER_PRINT
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property P_SUB_PRINTColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnP_SUB_PRINT
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property P_REGION_PRINTColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnP_REGION_PRINT
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property P_CITY_PRINTColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnP_CITY_PRINT
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property P_PUNKT_PRINTColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnP_PUNKT_PRINT
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property P_STREET_PRINTColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnP_STREET_PRINT
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0"),  _
+         Global.System.ComponentModel.Browsable(false)>  _
+        Public ReadOnly Property Count() As Integer
+            Get
+                Return Me.Rows.Count
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Default ReadOnly Property Item(ByVal index As Integer) As PS_SELECT_PRINTRow
+            Get
+                Return CType(Me.Rows(index),PS_SELECT_PRINTRow)
+            End Get
+        End Property
+        
+        <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Event PS_SELECT_PRINTRowChanging As PS_SELECT_PRINTRowChangeEventHandler
+        
+        <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Event PS_SELECT_PRINTRowChanged As PS_SELECT_PRINTRowChangeEventHandler
+        
+        <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Event PS_SELECT_PRINTRowDeleting As PS_SELECT_PRINTRowChangeEventHandler
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
+            Return New PS_SELECT_PRINTRow(builder)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Protected Overrides Function GetRowType() As Global.System.Type
+            Return GetType(PS_SELECT_PRINTRow)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Protected Overrides Sub OnRowChanged(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanged(e)
+            RaiseEvent PS_SELECT_PRINTRowChanged(Me, New PS_SELECT_PRINTRowChangeEvent(CType(e.Row,PS_SELECT_PRINTRow), e.Action))
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Protected Overrides Sub OnRowChanging(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanging(e)
+            RaiseEvent PS_SELECT_PRINTRowChanging(Me, New PS_SELECT_PRINTRowChangeEvent(CType(e.Row,PS_SELECT_PRINTRow), e.Action))
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Protected Overrides Sub OnRowDeleted(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowDeleted(e)
+            RaiseEvent PS_SELECT_PRINTRowDeleted(Me, New PS_SELECT_PRINTRowChangeEvent(CType(e.Row,PS_SELECT_PRINTRow), e.Action))
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Protected Overrides Sub OnRowDeleting(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowDeleting(e)
+            RaiseEvent PS_SELECT_PRINTRowDeleting(Me, New PS_SELECT_PRINTRowChangeEvent(CType(e.Row,PS_SELECT_PRINTRow), e.Action))
+        End Sub
+    End Class
+    
+    '''<summary>
+    '''Row event argument class
+    '''</summary>
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+    Partial Public Class PS_SELECT_PRINTRowChangeEvent
+        Inherits Global.System.EventArgs
+        
+        Private eventRow As PS_SELECT_PRINTRow
+        
+        Private eventAction As Global.System.Data.DataRowAction
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Sub New(ByVal row As PS_SELECT_PRINTRow, ByVal action As Global.System.Data.DataRowAction)
+            MyBase.New
+            Me.eventRow = row
+            Me.eventAction = action
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property Row() As PS_SELECT_PRINTRow
+            Get
+                Return Me.eventRow
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property Action() As Global.System.Data.DataRowAction
+            Get
+                Return Me.eventAction
+            End Get
+        End Property
+    End Class
+    
+    Partial Public Class IN_PART_SELECT_BY_PSDataTable
+        Inherits Global.System.Data.TypedTableBase(Of IN_PART_SELECT_BY_PSRow)
+        
+        Private column_REGION As Global.System.Data.DataColumn
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Sub New()
+            MyBase.New
+            Me.TableName = "IN_PART_SELECT_BY_PS"
+            Me.BeginInit
+            Me.InitClass
+            Me.EndInit
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Friend Sub New(ByVal table As Global.System.Data.DataTable)
+            MyBase.New
+            Me.TableName = table.TableName
+            If (table.CaseSensitive <> table.DataSet.CaseSensitive) Then
+                Me.CaseSensitive = table.CaseSensitive
+            End If
+            If (table.Locale.ToString <> table.DataSet.Locale.ToString) Then
+                Me.Locale = table.Locale
+            End If
+            If (table.Namespace <> table.DataSet.Namespace) Then
+                Me.Namespace = table.Namespace
+            End If
+            Me.Prefix = table.Prefix
+            Me.MinimumCapacity = table.MinimumCapacity
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property BANK_IDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnBANK_ID
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property RESIDENT_IDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnRESIDENT_ID
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property PARTNER_IDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnPARTNER_ID
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property NAMEPColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnNAMEP
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property KODSColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnKODS
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property INNColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnINN
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property ADRESColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnADRES
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property TYPEColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnTYPE
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property REGIONColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnREGION
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property PUNKTColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnPUNKT
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property STREETColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnSTREET
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property HOUSEColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnHOUSE
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property KORPUSColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnKORPUS
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property OFFICEColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnOFFICE
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property OGRNIPColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnOGRNIP
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property KIOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnKIO
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property OKATOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnOKATO
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property DGRColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDGR
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property OKPOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnOKPO
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property OKATO_LOCColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnOKATO_LOC
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property CHECK321PColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCHECK321P
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property KODCN0Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnKODCN0
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property ADRESS_R0Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnADRESS_R0
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property ADRESS_G0Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnADRESS_G0
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property ADRESS_U0Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnADRESS_U0
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property ADRESS_D0Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnADRESS_D0
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property ADRESS_K0Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnADRESS_K0
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property ADRESS_O0Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnADRESS_O0
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property KD0Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnKD0
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property SD0Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnSD0
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property VD01Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnVD01
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property VD02Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnVD02
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property VD03Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnVD03
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property VD04Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnVD04
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property VD05Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnVD05
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property VD06Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnVD06
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property DEL_FLAGColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDEL_FLAG
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property PR_CLOSEColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnPR_CLOSE
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0"),  _
+         Global.System.ComponentModel.Browsable(false)>  _
+        Public ReadOnly Property Count() As Integer
+            Get
+                Return Me.Rows.Count
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Default ReadOnly Property Item(ByVal index As Integer) As IN_PART_SELECT_BY_PSRow
+            Get
+                Return CType(Me.Rows(index),IN_PART_SELECT_BY_PSRow)
+            End Get
+        End Property
+        
+        <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Event IN_PART_SELECT_BY_PSRowChanging As IN_PART_SELECT_BY_PSRowChangeEventHandler
+    End Class
+    
+    Partial Public Class IN_PART_SELECT_BY_PSRow
+        Inherits Global.System.Data.DataRow
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
+            MyBase.New(rb)
+            Me.tableIN_PART_SELECT_BY_PS = CType(Me.Table,IN_PART_SELECT_BY_PSDataTable)
+        End Sub
+    End Class
+    
+    '''<summary>
+    '''Row event argument class
+    '''</summary>
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+    Partial Public Class IN_PART_SELECT_BY_PSRowChangeEvent
+        Inherits Global.System.EventArgs
+        
+        Private eventRow As IN_PART_SELECT_BY_PSRow
+        
+        Private eventAction As Global.System.Data.DataRowAction
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Sub New(ByVal row As IN_PART_SELECT_BY_PSRow, ByVal action As Global.System.Data.DataRowAction)
+            MyBase.New
+            Me.eventRow = row
+            Me.eventAction = action
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property Row() As IN_PART_SELECT_BY_PSRow
+            Get
+                Return Me.eventRow
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property Action() As Global.System.Data.DataRowAction
+            Get
+                Return Me.eventAction
+            End Get
+        End Property
+    End Class
+    
+    Partial Public Class RAZRESH_SELECTDataTable
+        Inherits Global.System.Data.TypedTableBase(Of RAZRESH_SELECTRow)
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Sub New()
+            MyBase.New
+            Me.TableName = "RAZRESH_SELECT"
+            Me.BeginInit
+            Me.InitClass
+            Me.EndInit
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Friend Sub New(ByVal table As Global.System.Data.DataTable)
+            MyBase.New
+            Me.TableName = table.TableName
+            If (table.CaseSensitive <> table.DataSet.CaseSensitive) Then
+                Me.CaseSensitive = table.CaseSensitive
+            End If
+            If (table.Locale.ToString <> table.DataSet.Locale.ToString) Then
+                Me.Locale = table.Locale
+            End If
+            If (table.Namespace <> table.DataSet.Namespace) Then
+                Me.Namespace = table.Namespace
+            End If
+            Me.Prefix = table.Prefix
+            Me.MinimumCapacity = table.MinimumCapacity
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property BANK_IDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnBANK_ID
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property RESIDENT_IDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnRESIDENT_ID
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property PS_IDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnPS_ID
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property RAZR_IDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnRAZR_ID
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property N_RAZRColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnN_RAZR
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property D_RAZRColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnD_RAZR
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property SUM_RAZRColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnSUM_RAZR
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property KODSColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnKODS
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property D_ENDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnD_END
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property DEL_FLAGColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDEL_FLAG
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property VALKColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnVALK
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property UNI_IDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnUNI_ID
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property MIGRATE_SURROGATColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnMIGRATE_SURROGAT
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0"),  _
+         Global.System.ComponentModel.Browsable(false)>  _
+        Public ReadOnly Property Count() As Integer
+            Get
+                Return Me.Rows.Count
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Default ReadOnly Property Item(ByVal index As Integer) As RAZRESH_SELECTRow
+            Get
+                Return CType(Me.Rows(index),RAZRESH_SELECTRow)
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Overrides Function Clone() As Global.System.Data.DataTable
+            Dim cln As RAZRESH_SELECTDataTable = CType(MyBase.Clone,RAZRESH_SELECTDataTable)
+            cln.InitVars
+            Return cln
+        End Function
+    End Class
+    
+    '''<summary>
+    '''Represents strongly named DataRow class.
+    '''</summary>
+    Partial Public Class RAZRESH_SELECTRow
+        Inherits Global.System.Data.DataRow
+        
+        Private tableRAZRESH_SELECT As RAZRESH_SELECTDataTable
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
+            MyBase.New(rb)
+            Me.tableRAZRESH_SELECT = CType(Me.Table,RAZRESH_SELECTDataTable)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property BANK_ID() As Integer
+            Get
+                Return CType(Me(Me.tableRAZRESH_SELECT.BANK_IDColumn),Integer)
+            End Get
+            Set
+                Me(Me.tableRAZRESH_SELECT.BANK_IDColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property RESIDENT_ID() As Integer
+            Get
+                Return CType(Me(Me.tableRAZRESH_SELECT.RESIDENT_IDColumn),Integer)
+            End Get
+            Set
+                Me(Me.tableRAZRESH_SELECT.RESIDENT_IDColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property PS_ID() As Integer
+            Get
+                Return CType(Me(Me.tableRAZRESH_SELECT.PS_IDColumn),Integer)
+            End Get
+            Set
+                Me(Me.tableRAZRESH_SELECT.PS_IDColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property RAZR_ID() As Integer
+            Get
+                Return CType(Me(Me.tableRAZRESH_SELECT.RAZR_IDColumn),Integer)
+            End Get
+            Set
+                Me(Me.tableRAZRESH_SELECT.RAZR_IDColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property N_RAZR() As String
+            Get
+                Return CType(Me(Me.tableRAZRESH_SELECT.N_RAZRColumn),String)
+            End Get
+            Set
+                Me(Me.tableRAZRESH_SELECT.N_RAZRColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property D_RAZR() As Date
+            Get
+                Return CType(Me(Me.tableRAZRESH_SELECT.D_RAZRColumn),Date)
+            End Get
+            Set
+                Me(Me.tableRAZRESH_SELECT.D_RAZRColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property SUM_RAZR() As Decimal
+            Get
+                Return CType(Me(Me.tableRAZRESH_SELECT.SUM_RAZRColumn),Decimal)
+            End Get
+            Set
+                Me(Me.tableRAZRESH_SELECT.SUM_RAZRColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property KODS() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableRAZRESH_SELECT.KODSColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'KODS' в таблице 'RAZRESH_SELECT' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableRAZRESH_SELECT.KODSColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property D_END() As Date
+            Get
+                Return CType(Me(Me.tableRAZRESH_SELECT.D_ENDColumn),Date)
+            End Get
+            Set
+                Me(Me.tableRAZRESH_SELECT.D_ENDColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property DEL_FLAG() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableRAZRESH_SELECT.DEL_FLAGColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'DEL_FLAG' в таблице 'RAZRESH_SELECT' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableRAZRESH_SELECT.DEL_FLAGColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property VALK() As String
+            Get
+                Return CType(Me(Me.tableRAZRESH_SELECT.VALKColumn),String)
+            End Get
+            Set
+                Me(Me.tableRAZRESH_SELECT.VALKColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property UNI_ID() As Global.System.Guid
+            Get
+                Try 
+                    Return CType(Me(Me.tableRAZRESH_SELECT.UNI_IDColumn),Global.System.Guid)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'UNI_ID' в таблице 'RAZRESH_SELECT' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableRAZRESH_SELECT.UNI_IDColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property MIGRATE_SURROGAT() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableRAZRESH_SELECT.MIGRATE_SURROGATColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Значение для столбца 'MIGRATE_SURROGAT' в таблице 'RAZRESH_SELECT' равно DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableRAZRESH_SELECT.MIGRATE_SURROGATColumn) = value
+            End Set
+        End Property
+    End Class
+    
+    '''<summary>
+    '''Row event argument class
+    '''</summary>
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+    Partial Public Class RAZRESH_SELECTRowChangeEvent
+        Inherits Global.System.EventArgs
+        
+        Private eventRow As RAZRESH_SELECTRow
+        
+        Private eventAction As Global.System.Data.DataRowAction
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Sub New(ByVal row As RAZRESH_SELECTRow, ByVal action As Global.System.Data.DataRowAction)
+            MyBase.New
+            Me.eventRow = row
+            Me.eventAction = action
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property Row() As RAZRESH_SELECTRow
+            Get
+                Return Me.eventRow
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property Action() As Global.System.Data.DataRowAction
+            Get
+                Return Me.eventAction
+            End Get
+        End Property
+    End Class
+End Class
