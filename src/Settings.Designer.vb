@@ -69,7 +69,7 @@ Partial Friend NotInheritable Class MySettings
     <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
      Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
      Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.ConnectionString),  _
-     Global.System.Configuration.DefaultSettingValueAttribute("Data Source=127.0.0.1,1433;Initial Catalog=BCC_2240;Integrated Security=True;Encrypt=False")>  _
+     Global.System.Configuration.DefaultSettingValueAttribute("Data Source=127.0.0.1,1433;Initial Catalog=BCC_2240;User ID=ELSANOR;Password=;Encrypt=False")>  _
     Public ReadOnly Property FENTARO_2240ConnectionString() As String
         Get
             Return CType(Me("FENTARO_2240ConnectionString"),String)
@@ -79,7 +79,7 @@ Partial Friend NotInheritable Class MySettings
     <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
      Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
      Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.ConnectionString),  _
-     Global.System.Configuration.DefaultSettingValueAttribute("Data Source=127.0.0.1,1433;Initial Catalog=BCC_2240;Integrated Security=True;Encrypt=False")>  _
+     Global.System.Configuration.DefaultSettingValueAttribute("Data Source=127.0.0.1,1433;Initial Catalog=BCC_2240;User ID=ELSANOR;Password=;Encrypt=False")>  _
     Public ReadOnly Property FENTARO_2330ConnectionString() As String
         Get
             Return CType(Me("FENTARO_2330ConnectionString"),String)
@@ -89,7 +89,7 @@ Partial Friend NotInheritable Class MySettings
     <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
      Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
      Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.ConnectionString),  _
-     Global.System.Configuration.DefaultSettingValueAttribute("Data Source=127.0.0.1,1433;Initial Catalog=BCC_2240;Integrated Security=True;Encrypt=False")>  _
+     Global.System.Configuration.DefaultSettingValueAttribute("Data Source=127.0.0.1,1433;Initial Catalog=BCC_2240;User ID=ELSANOR;Password=;Encrypt=False")>  _
     Public ReadOnly Property FENTARO_2420ConnectionString() As String
         Get
             Return CType(Me("FENTARO_2420ConnectionString"),String)
@@ -99,7 +99,7 @@ Partial Friend NotInheritable Class MySettings
     <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
      Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
      Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.ConnectionString),  _
-     Global.System.Configuration.DefaultSettingValueAttribute("Data Source=127.0.0.1,1433;Initial Catalog=BCC_2240;Integrated Security=True;Encrypt=False")>  _
+     Global.System.Configuration.DefaultSettingValueAttribute("Data Source=127.0.0.1,1433;Initial Catalog=BCC_2240;User ID=ELSANOR;Password=;Encrypt=False")>  _
     Public ReadOnly Property ALLEZAConnectionString() As String
         Get
             Return CType(Me("ALLEZAConnectionString"),String)
@@ -109,7 +109,7 @@ Partial Friend NotInheritable Class MySettings
     <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
      Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
      Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.ConnectionString),  _
-     Global.System.Configuration.DefaultSettingValueAttribute("Data Source=127.0.0.1,1433;Initial Catalog=BCC_2240;Integrated Security=True;Encrypt=False")>  _
+     Global.System.Configuration.DefaultSettingValueAttribute("Data Source=127.0.0.1,1433;Initial Catalog=BCC_2240;User ID=ELSANOR;Password=;Encrypt=False")>  _
     Public ReadOnly Property ZENSATIAConnectionString() As String
         Get
             Return CType(Me("ZENSATIAConnectionString"),String)
