@@ -352,7 +352,7 @@ Partial Public Class FrmDOGOVOR_Credit
 
     Private Sub DOGOVOR_IN_PART_INSERT(PARTNER_ID As Integer, NPP As Integer)
         Dim cmd As SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.DOGOVOR_IN_PART_INSERT", CommandType.StoredProcedure)
-        cmd.Parameters.AddWithValue("@BANK_ID", BCCAS.Current.MDI.CurrentID.BANK_ID)
+        cmd.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
         cmd.Parameters.AddWithValue("@RESIDENT_ID", _resident_id)
         cmd.Parameters.AddWithValue("@DOG_ID", _dog_id)
         cmd.Parameters.AddWithValue("@DOG_NPP", _dog_npp)
@@ -377,7 +377,7 @@ Partial Public Class FrmDOGOVOR_Credit
 
     Private Sub DOGOVOR_IN_PART_DELETE(DOG_IN_PART_ID As Integer)
         Dim cmd As SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.DOGOVOR_IN_PART_DELETE", CommandType.StoredProcedure)
-        cmd.Parameters.AddWithValue("@BANK_ID", BCCAS.Current.MDI.CurrentID.BANK_ID)
+        cmd.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
         cmd.Parameters.AddWithValue("@RESIDENT_ID", _resident_id)
         cmd.Parameters.AddWithValue("@DOG_ID", _dog_id)
         cmd.Parameters.AddWithValue("@DOG_NPP", _dog_npp)
@@ -398,7 +398,7 @@ Partial Public Class FrmDOGOVOR_Credit
 
     Private Sub DOGOVOR_IN_PART_UPDATE(DOG_IN_PART_ID As Integer, NPP As Integer)
         Dim cmd As SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.DOGOVOR_IN_PART_UPDATE", CommandType.StoredProcedure)
-        cmd.Parameters.AddWithValue("@BANK_ID", BCCAS.Current.MDI.CurrentID.BANK_ID)
+        cmd.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
         cmd.Parameters.AddWithValue("@RESIDENT_ID", _resident_id)
         cmd.Parameters.AddWithValue("@DOG_ID", _dog_id)
         cmd.Parameters.AddWithValue("@DOG_NPP", _dog_npp)

@@ -372,7 +372,7 @@ Partial Public Class FrmMDI_DOGOVOR
     ''' <summary>
     ''' Single delete of the contract on Table's current row, together with its agreements.
     ''' </summary>
-    Public Sub Delete()
+    Public Sub Delete() Implements MDI.IMDI.Delete
         If (Table.RowCount = 0) Then Exit Sub
         If BCCAS.Message.Question("Вы действительно хотите удалить Контракт (Договор) вместе с доп. соглашениями?", "Удаление Контракта (Договора)", True) <> System.Windows.Forms.DialogResult.Yes Then Exit Sub
         Dim errorMsg As String = Nothing
@@ -500,7 +500,7 @@ Partial Public Class FrmMDI_DOGOVOR
     ''' Opens the contract at LAST_DOG_NPP, i.e. at its last numbered record. An IS_CONTRACT of 1
     ''' opens the contract form and any other value opens the credit form.
     ''' </summary>
-    Public Sub Edit()
+    Public Sub Edit() Implements MDI.IMDI.Edit
         If Table.RowCount = 0 Then Exit Sub
         Dim isContract As Boolean = Table.CurrentRow.Cells("IS_CONTRACT").Value = 1
         Dim residentID As Integer = Table.CurrentRow.Cells("RESIDENT_ID").Value

@@ -18,7 +18,7 @@ Partial Public Class FrmMDI_DOGOVOR
             Return DOGContextMenuFilter
         End Get
     End Property
-    Public ReadOnly Property AddMenu As ContextMenuStrip Implements MDI.IMDI.AddMenu
+    Public ReadOnly Property AddMenu As ContextMenuStrip
         Get
             Return DOGContextMenuAdd
         End Get
@@ -287,7 +287,7 @@ Partial Public Class FrmMDI_DOGOVOR
         End If
     End Sub
 
-    Public Sub Add()
+    Public Sub Add() Implements MDI.IMDI.Add
     End Sub
     Public Sub Add(ByVal IsContract As Boolean)
         If Not MDI.IsAccess(MDI.MDIForm.Dogovor, BCCAS.Security.User.Access.Insert) Then Exit Sub
@@ -327,7 +327,7 @@ Partial Public Class FrmMDI_DOGOVOR
             Create.ShowDialog()
         End Using
     End Sub
-    Public Sub Authorise()
+    Public Sub Authorise() Implements MDI.IMDI.Authorise
         If Table.RowCount = 0 Then Exit Sub
         ' Toggles the state: a record with no D_AUTHORISE is authorised, and an authorised one is
         ' de-authorised.

@@ -123,7 +123,7 @@ Public Class FrmMDI_IN_PART
         End If
     End Sub
 
-    Public Overloads Sub [Lock](checkedTable As Data.GridView, lockRecord As Boolean) Implements MDI.IMDI.Lock
+    Public Overloads Sub [Lock](checkedTable As Data.GridView, lockRecord As Boolean)
         Dim chosenRows = checkedTable.ChosenRows
         Dim k As Integer = 0
         Cursor = Cursors.WaitCursor
@@ -235,7 +235,7 @@ Public Class FrmMDI_IN_PART
         End If
     End Sub
 
-    Public Overloads Sub [Delete](checkedTable As Data.GridView) Implements MDI.IMDI.Delete
+    Public Overloads Sub [Delete](checkedTable As Data.GridView)
         If Message.Question("Вы действительно хотите удалить сведения выбранных Контрагентов?", "Массовое удаление Контрагентов", True) <> DialogResult.Yes Then Exit Sub
         Dim chosenRows = checkedTable.ChosenRows
         Dim k As Integer = 0

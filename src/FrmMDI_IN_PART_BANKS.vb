@@ -141,7 +141,7 @@ Public Class FrmMDI_IN_PART_BANKS
     End Sub
 
     ''' <summary>Массовое открытие или закрытие для редактирования Иностранного контрагента</summary>
-    Public Sub Lock(ByVal checkedTable As Data.GridView, ByVal lockRecord As Boolean) Implements IMDI.Lock
+    Public Sub Lock(ByVal checkedTable As Data.GridView, ByVal lockRecord As Boolean)
         Dim rows As List(Of DataGridViewRow) = checkedTable.ChosenRows
         ' Nothing for an Integer is 0, so the loop starts at the first chosen row.
         Dim i As Integer = Nothing
@@ -283,7 +283,7 @@ Public Class FrmMDI_IN_PART_BANKS
     End Sub
 
     ''' <summary>Массовое удаление ИП</summary>
-    Public Sub Delete(ByVal checkedTable As Data.GridView) Implements IMDI.Delete
+    Public Sub Delete(ByVal checkedTable As Data.GridView)
         ' The user confirms once for the whole chosen set.
         If Message.Question("Вы действительно хотите удалить сведения выбранных Банков Иностранного Контрагента?", "Массовое удаление Банков Иностранного Контрагента", True) <> Windows.Forms.DialogResult.Yes Then Exit Sub
 

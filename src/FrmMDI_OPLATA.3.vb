@@ -8,12 +8,12 @@ Imports ELSANOR.MDI.MDIForm
 
 Partial Public Class FrmMDI_OPLATA
     Inherits Form
-    Implements MDI.IMDI
+    Implements MDI.IMDI, ISortableMDI, IEditMDI, ILockMDI, IDeleteMDI, IAuthoriselMDI
 
 #Region "Операции над документами"
 
     ''' <summary> Упорядочить все платежи Клиента Банка в календарной последовательности </summary>
-    Public Sub Sort() Implements MDI.IMDI.Sort, ISortableMDI.Sort
+    Public Sub Sort() Implements ISortableMDI.Sort
         ' The rights check runs before the confirmation, so a user without update rights never
         ' sees the question.
         If Not MDI.IsAccess(MDIForm.Oplata, User.Access.UpdateAccess) Then
@@ -237,7 +237,7 @@ Partial Public Class FrmMDI_OPLATA
 
     ''' <summary> Массовое удаление отмеченных документов </summary>
     ''' <param name="checkedTable">Таблица с отмеченными пользователем строками</param>
-    Public Sub Delete(ByVal checkedTable As GridView) Implements MDI.IMDI.Delete
+    Public Sub Delete(ByVal checkedTable As GridView)
         Dim canIgnore As Boolean
         ' Bulk delete asks for confirmation once for all chosen rows. Bulk lock and authorise do
         ' not ask at all.

@@ -754,7 +754,7 @@ Partial Public Class FrmMDI_PD
     End Function
 
     '5)
-    Public Sub Exclude() Implements IMDI.Exclude
+    Public Sub Exclude()
 
         If Table.RowCount = 0 Then Return
 

@@ -98,7 +98,7 @@ Partial Public Class FrmMDI_PD
             Lock = False
         End If
     End Function
-    Public Sub Lock(checkedTable As GridView, lockRecord As Boolean) Implements MDI.IMDI.Lock
+    Public Sub Lock(checkedTable As GridView, lockRecord As Boolean)
         Dim rows As System.Collections.Generic.List(Of DataGridViewRow) = checkedTable.ChosenRows
 
         Dim row As Integer = 0, canIgnore As Boolean

@@ -106,7 +106,7 @@ Public Class FrmMDI_SCHET : Implements MDI.IMDI
 
         End If
     End Sub
-    Public Sub Lock(ByVal checkedTable As GridView, ByVal lockRecord As Boolean) Implements MDI.IMDI.Lock
+    Public Sub Lock(ByVal checkedTable As GridView, ByVal lockRecord As Boolean)
         Dim currentRow As Integer
         Dim canIgnore As Boolean
         Dim rows As List(Of DataGridViewRow) = checkedTable.ChosenRows
@@ -234,7 +234,7 @@ Public Class FrmMDI_SCHET : Implements MDI.IMDI
             End If
         End If
     End Sub
-    Public Sub Delete(ByVal checkedTable As GridView) Implements MDI.IMDI.Delete
+    Public Sub Delete(ByVal checkedTable As GridView)
         Dim currentRow As Integer
         Dim canIgnore As Boolean
 

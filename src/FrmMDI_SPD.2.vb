@@ -24,7 +24,7 @@ Partial Public Class FrmMDI_SPD
     End Property
 
 
-    Public ReadOnly Property AddMenu As ContextMenuStrip Implements MDI.IMDI.AddMenu
+    Public ReadOnly Property AddMenu As ContextMenuStrip
         Get
             Return SPDContextMenuAdd
         End Get
@@ -187,7 +187,7 @@ Partial Public Class FrmMDI_SPD
     ''' <summary>
     ''' Добавление новой справки о подтверждающих документах
     ''' </summary>
-    Public Sub Add()
+    Public Sub Add() Implements MDI.IMDI.Add
         ' Without an argument a new certificate uses the PRIZ_138 "2" form.
         Add("2")
     End Sub
@@ -246,7 +246,7 @@ Partial Public Class FrmMDI_SPD
     ''' <summary>
     ''' Авторизация текущей строки таблицы
     ''' </summary>
-    Public Sub Authorise()
+    Public Sub Authorise() Implements MDI.IMDI.Authorise
         ' Only the certificate under the cursor is handled.
         If Table.RowCount = 0 Then Exit Sub
 
@@ -360,7 +360,7 @@ Partial Public Class FrmMDI_SPD
     ''' <summary>
     ''' Удаление текущей строки таблицы
     ''' </summary>
-    Public Sub Delete()
+    Public Sub Delete() Implements MDI.IMDI.Delete
         ' Nothing is sent unless the grid has a row and the user answers Yes.
         If Table.RowCount = 0 OrElse BCCAS.Message.Question("Вы действительно хотите удалить справку о подтверждающих документах?", "Удаление СПД", True) <> DialogResult.Yes Then Exit Sub
 

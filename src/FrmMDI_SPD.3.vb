@@ -38,7 +38,7 @@ Partial Public Class FrmMDI_SPD
     End Sub
 #End Region
 
-    Public Sub Edit()
+    Public Sub Edit() Implements MDI.IMDI.Edit
         If GridSPD.RowCount = 0 Or GridPD.RowCount = 0 Then Exit Sub
         Dim residentID As Integer = DirectCast(GridSPD.CurrentRow.Cells("RESIDENT_ID").Value, Integer)
         Dim psID As Integer = DirectCast(GridSPD.CurrentRow.Cells("PS_ID").Value, Integer)
@@ -70,7 +70,7 @@ Partial Public Class FrmMDI_SPD
 
     End Sub
 
-    Public Sub Lock()
+    Public Sub Lock() Implements MDI.IMDI.Lock
         If Table.RowCount = 0 Then Exit Sub
         ' Toggles the record: an open record (PR_CLOSE null) gets closed, and a closed one gets
         ' opened.
@@ -220,7 +220,7 @@ Partial Public Class FrmMDI_SPD
 
     End Function
 
-    Public Sub View()
+    Public Sub View() Implements MDI.IMDI.View
         If Table.RowCount = 0 Then Exit Sub
         Dim residentID As Integer = DirectCast(Table.CurrentRow.Cells("RESIDENT_ID").Value, Integer)
         Dim psID As Integer = DirectCast(Table.CurrentRow.Cells("PS_ID").Value, Integer)
@@ -234,7 +234,7 @@ Partial Public Class FrmMDI_SPD
 
         FrmReportViewer.Print_SPR_CONFIRM(0, residentID, psID, sprID, "", "", 1)
     End Sub
-    Public Sub Print()
+    Public Sub Print() Implements MDI.IMDI.Print
         If Table.RowCount = 0 Then Exit Sub
         Dim residentID As Integer = DirectCast(Table.CurrentRow.Cells("RESIDENT_ID").Value, Integer)
         Dim psID As Integer = DirectCast(Table.CurrentRow.Cells("PS_ID").Value, Integer)

@@ -31,7 +31,7 @@ Partial Public Class FrmMDI_SVO
     End Get
   End Property
 
-  Public ReadOnly Property AddMenu As ContextMenuStrip Implements IMDI.AddMenu
+  Public ReadOnly Property AddMenu As ContextMenuStrip
     Get
       Return SVOContextMenuAdd
     End Get

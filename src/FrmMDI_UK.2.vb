@@ -30,7 +30,7 @@ Partial Public Class FrmMDI_UK
         End Get
     End Property
 
-    Public ReadOnly Property AddMenu As ContextMenuStrip Implements MDI.IMDI.AddMenu
+    Public ReadOnly Property AddMenu As ContextMenuStrip
         Get
             Return DocumentsContextMenuAdd
         End Get
@@ -387,7 +387,7 @@ Partial Public Class FrmMDI_UK
     End Sub
 
 
-    Public Sub Add()
+    Public Sub Add() Implements MDI.IMDI.Add
 
     End Sub
     Public Sub Add(IsContract As Boolean)
@@ -405,7 +405,7 @@ Partial Public Class FrmMDI_UK
             End Using
         End If
     End Sub
-    Public Sub Delete()
+    Public Sub Delete() Implements MDI.IMDI.Delete
         If Table.RowCount = 0 Then Return
         If Message.Question("Вы действительно хотите удалить УК?", "Удаление УК", True) <> DialogResult.Yes Then Return
 

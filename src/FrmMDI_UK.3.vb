@@ -482,7 +482,7 @@ Partial Public Class FrmMDI_UK
 #End Region
 
 #Region "Authorise"
-    Public Sub Authorise()
+    Public Sub Authorise() Implements MDI.IMDI.Authorise
         If (Me.Table.RowCount = 0) Then
             Exit Sub
         End If

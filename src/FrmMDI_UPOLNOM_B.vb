@@ -84,7 +84,7 @@ Public Class FrmMDI_UPOLNOM_B
     End Sub
 #End Region
 
-    Public ReadOnly Property MDIType As MDIForm
+    Public ReadOnly Property MDIType As MDIForm Implements MDI.IMDI.MDIType
         Get
             Return MDIForm.UpolnomB
         End Get

@@ -163,7 +163,7 @@ Public Class FrmMDI_UPOLNOM_R
     ''' <summary>
     ''' Applies one direction, lock or unlock, to every chosen row.
     ''' </summary>
-    Public Sub Lock(checkedTable As Data.GridView, lockRecord As Boolean) Implements MDI.IMDI.Lock
+    Public Sub Lock(checkedTable As Data.GridView, lockRecord As Boolean)
         Dim l As List(Of DataGridViewRow) = checkedTable.ChosenRows
         Dim i As Integer = 0
         Dim ignoreAll As Boolean
@@ -296,7 +296,7 @@ Public Class FrmMDI_UPOLNOM_R
         End If
     End Sub
 
-    Public Sub Delete(checkedTable As Data.GridView) Implements MDI.IMDI.Delete
+    Public Sub Delete(checkedTable As Data.GridView)
         ' One confirmation covers the whole batch. No further question is asked per row.
         If Message.Question("Вы действительно хотите удалить информацию выбранных уполномоченных лиц Клиента Банка?",
                             "Массовое удаление уполномоченных лиц Клиента Банка", True) <> DialogResult.Yes Then Exit Sub

@@ -26,7 +26,7 @@ Public Class FrmMDI_VO
         End Get
     End Property
 
-    Public ReadOnly Property AddMenu As System.Windows.Forms.ContextMenuStrip Implements MDI.IMDI.AddMenu
+    Public ReadOnly Property AddMenu As System.Windows.Forms.ContextMenuStrip
         Get
             Return DocumentsContextMenuAdd
         End Get
@@ -124,7 +124,7 @@ Public Class FrmMDI_VO
     ''' <summary>
     ''' With no argument, the 181 form is used, the same as the first item of the Add menu.
     ''' </summary>
-    Public Sub Add()
+    Public Sub Add() Implements MDI.IMDI.Add
         Me.Add("2")
     End Sub
 
@@ -178,7 +178,7 @@ Public Class FrmMDI_VO
         End If
     End Sub
 
-    Public Sub Authorise()
+    Public Sub Authorise() Implements MDI.IMDI.Authorise
         If Me.Table.RowCount = 0 Then Exit Sub
         ' This toggles: an empty D_AUTHORISE authorises the row, and a filled one cancels
         ' authorisation.
@@ -186,13 +186,13 @@ Public Class FrmMDI_VO
         FrmMDI_SVO.AuthoriseVO(DirectCast(Me.Table.CurrentRow.Cells("RESIDENT_ID").Value, Integer), DirectCast(Me.Table.CurrentRow.Cells("VO_ID").Value, Integer), Me.Table.CurrentRow.Cells("N_UVED").Value.ToString, DirectCast(Me.Table.CurrentRow.Cells("D_SPR").Value, Date), onAuthorise)
     End Sub
 
-    Public Sub Delete()
+    Public Sub Delete() Implements MDI.IMDI.Delete
         If Me.Table.RowCount <> 0 AndAlso BCCAS.Message.Question("Вы действительно хотите удалить валютную операцию?", "Удаление валютной операции", True) = System.Windows.Forms.DialogResult.Yes Then
             FrmMDI_SVO.DeleteVO(DirectCast(Me.Table.CurrentRow.Cells("RESIDENT_ID").Value, Integer), DirectCast(Me.Table.CurrentRow.Cells("VO_ID").Value, Integer), Me.Table.CurrentRow.Cells("N_UVED").Value.ToString, DirectCast(Me.Table.CurrentRow.Cells("D_SPR").Value, Date))
         End If
     End Sub
 
-    Public Sub Edit()
+    Public Sub Edit() Implements MDI.IMDI.Edit
         If Me.Table.RowCount = 0 Then Exit Sub
         Dim residentID As Integer = DirectCast(Me.Table.CurrentRow.Cells("RESIDENT_ID").Value, Integer)
         Dim svoVOID As Integer = DirectCast(Me.Table.CurrentRow.Cells("VO_ID").Value, Integer)
@@ -212,14 +212,14 @@ Public Class FrmMDI_VO
         End Using
     End Sub
 
-    Public Sub Lock()
+    Public Sub Lock() Implements MDI.IMDI.Lock
         If Me.Table.RowCount = 0 Then Exit Sub
         ' This toggles: an empty PR_CLOSE locks the row, and a filled one unlocks it.
         Dim onLock As Boolean = IsDBNull(Me.Table.CurrentRow.Cells("PR_CLOSE").Value)
         FrmMDI_SVO.LockVO(DirectCast(Me.Table.CurrentRow.Cells("RESIDENT_ID").Value, Integer), DirectCast(Me.Table.CurrentRow.Cells("VO_ID").Value, Integer), Me.Table.CurrentRow.Cells("N_UVED").Value.ToString, DirectCast(Me.Table.CurrentRow.Cells("D_SPR").Value, Date), onLock)
     End Sub
 
-    Public Sub Print()
+    Public Sub Print() Implements MDI.IMDI.Print
         If Me.Table.RowCount <> 0 Then
             Dim resID As Integer = DirectCast(Me.Table.CurrentRow.Cells("RESIDENT_ID").Value, Integer)
             Dim vID As String = DirectCast(Me.Table.CurrentRow.Cells("SPR_ID").Value, Integer)
@@ -227,7 +227,7 @@ Public Class FrmMDI_VO
         End If
     End Sub
 
-    Public Sub View()
+    Public Sub View() Implements MDI.IMDI.View
         If Me.Table.RowCount <> 0 Then
             Dim resID As Integer = DirectCast(Me.Table.CurrentRow.Cells("RESIDENT_ID").Value, Integer)
             Dim vID As String = DirectCast(Me.Table.CurrentRow.Cells("SPR_ID").Value, Integer)

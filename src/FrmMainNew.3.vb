@@ -736,23 +736,23 @@ Partial Public Class FrmMainNew
     End Sub
 
     Private Sub mnuUpolnomB_Click(sender As Object, e As EventArgs) Handles mnuUpolnomB.Click
-        OpenMDIForm(BCCAS.MDI.MDIForm.UpolnomB)
+        OpenMDIForm(MDI.MDIForm.UpolnomB)
     End Sub
 
     Private Sub mnuGroups_Click(sender As Object, e As EventArgs) Handles mnuGroups.Click
-        OpenMDIForm(BCCAS.MDI.MDIForm.Groups)
+        OpenMDIForm(MDI.MDIForm.Groups)
     End Sub
 
     Private Sub mnuResidents_Click(sender As Object, e As EventArgs) Handles mnuResidents.Click
-        OpenMDIForm(BCCAS.MDI.MDIForm.Residents)
+        OpenMDIForm(MDI.MDIForm.Residents)
     End Sub
 
     Private Sub mnuUpolmonR_Click(sender As Object, e As EventArgs) Handles mnuUpolmonR.Click
-        OpenMDIForm(BCCAS.MDI.MDIForm.UpolnomR)
+        OpenMDIForm(MDI.MDIForm.UpolnomR)
     End Sub
 
     Private Sub mnuSchet_Click(sender As Object, e As EventArgs) Handles mnuSchet.Click
-        OpenMDIForm(BCCAS.MDI.MDIForm.Scheta)
+        OpenMDIForm(MDI.MDIForm.Scheta)
     End Sub
 
     Private Sub mnuZarubezhSchet_Click(sender As Object, e As EventArgs) Handles mnuZarubezhSchet.Click
@@ -761,19 +761,19 @@ Partial Public Class FrmMainNew
     End Sub
 
     Private Sub mnuPartners_Click(sender As Object, e As EventArgs) Handles mnuPartners.Click
-        OpenMDIForm(BCCAS.MDI.MDIForm.InPart)
+        OpenMDIForm(MDI.MDIForm.InPart)
     End Sub
 
     Private Sub mnuPartnerBanks_Click(sender As Object, e As EventArgs) Handles mnuPartnerBanks.Click
-        OpenMDIForm(BCCAS.MDI.MDIForm.InPartBanks)
+        OpenMDIForm(MDI.MDIForm.InPartBanks)
     End Sub
 
     Private Sub mnuThirdParty_Click(sender As Object, e As EventArgs) Handles mnuThirdParty.Click
-        OpenMDIForm(BCCAS.MDI.MDIForm.ThirdParty)
+        OpenMDIForm(MDI.MDIForm.ThirdParty)
     End Sub
 
     Private Sub mnuDogovor_Click(sender As Object, e As EventArgs) Handles mnuDogovor.Click
-        OpenMDIForm(BCCAS.MDI.MDIForm.Dogovor)
+        OpenMDIForm(MDI.MDIForm.Dogovor)
     End Sub
 
 #End Region
@@ -781,31 +781,31 @@ Partial Public Class FrmMainNew
 #Region "Документы"
 
     Private Sub mnuUK_Click(sender As Object, e As EventArgs) Handles mnuUK.Click
-        OpenMDIForm(BCCAS.MDI.MDIForm.UK)
+        OpenMDIForm(MDI.MDIForm.UK)
     End Sub
 
     Private Sub mnuOplata_Click(sender As Object, e As EventArgs) Handles mnuOplata.Click
-        OpenMDIForm(BCCAS.MDI.MDIForm.Oplata)
+        OpenMDIForm(MDI.MDIForm.Oplata)
     End Sub
 
     Private Sub mnuPD_Click(sender As Object, e As EventArgs) Handles mnuPD.Click
-        OpenMDIForm(BCCAS.MDI.MDIForm.PD)
+        OpenMDIForm(MDI.MDIForm.PD)
     End Sub
 
     Private Sub mnuSprConfirm_Click(sender As Object, e As EventArgs) Handles mnuSprConfirm.Click
-        OpenMDIForm(BCCAS.MDI.MDIForm.SPD)
+        OpenMDIForm(MDI.MDIForm.SPD)
     End Sub
 
     Private Sub mnuVO_Click(sender As Object, e As EventArgs) Handles mnuVO.Click
-        OpenMDIForm(BCCAS.MDI.MDIForm.VO)
+        OpenMDIForm(MDI.MDIForm.VO)
     End Sub
 
     Private Sub mnuSprValOpr_Click(sender As Object, e As EventArgs) Handles mnuSprValOpr.Click
-        OpenMDIForm(BCCAS.MDI.MDIForm.SVO)
+        OpenMDIForm(MDI.MDIForm.SVO)
     End Sub
 
     Private Sub mnuGraficFiles_Click(sender As Object, e As EventArgs) Handles mnuGraficFiles.Click
-        OpenMDIForm(BCCAS.MDI.MDIForm.GraficFiles)
+        OpenMDIForm(MDI.MDIForm.GraficFiles)
     End Sub
 
 #End Region

@@ -3,7 +3,7 @@ Partial Class FrmMainNew
     Inherits System.Windows.Forms.Form
 
     Public FFrmDebug As FrmDebug
-    Public MdiChildOrder As LinkedList(Of MDI.MDIForm)
+    Public MdiChildOrder As New LinkedList(Of MDI.MDIForm)
 
     Private components As System.ComponentModel.IContainer
     Friend WithEvents menuMain As System.Windows.Forms.MenuStrip
@@ -52,10 +52,10 @@ Partial Class FrmMainNew
     Friend WithEvents btnCSVLoad As System.Windows.Forms.ToolStripSplitButton
     Private WithEvents Panel2 As System.Windows.Forms.Panel
     Private WithEvents grbUK As System.Windows.Forms.GroupBox
-    Private WithEvents cmbUK As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbUK As System.Windows.Forms.ComboBox
     Private WithEvents grbResidents As System.Windows.Forms.GroupBox
-    Private WithEvents cmbResidents As System.Windows.Forms.ComboBox
-    Private WithEvents cmbGroups As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbResidents As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbGroups As System.Windows.Forms.ComboBox
     Private WithEvents btnFindUK As System.Windows.Forms.Button
     Private WithEvents btnFindResident As System.Windows.Forms.Button
     Friend WithEvents btnVK As System.Windows.Forms.ToolStripButton

@@ -86,12 +86,10 @@ Partial Public Class FrmMainNew
     End Sub
 
     ''' <summary>
-    ''' The form Name is matched to the enum name ignoring case; the result is Nothing when no match
-    ''' is found.
+    ''' The open child of that list type; the result is Nothing when no match is found.
     ''' </summary>
     Public Function GetMDIForm(frmName As MDI.MDIForm) As Form
-        'Поиск без учета регистма символов
-        GetMDIForm = Array.Find(MdiChildren(), Function(f As Form) String.Equals(f.Name, frmName.ToString(), StringComparison.OrdinalIgnoreCase))
+        GetMDIForm = Array.Find(MdiChildren(), Function(f As Form) GetMDIFormType(f) = frmName)
     End Function
 
     ''' <summary>
@@ -120,6 +118,32 @@ Partial Public Class FrmMainNew
 
         ' The last node is the most recently activated child.
         Return MdiChildOrder.Last.Value
+    End Function
+
+    ''' <summary>
+    ''' State of the current row of a list for the toolbar: rows, position, and whether the row is
+    ''' closed for editing (PR_CLOSE) or authorised (D_AUTHORISE), where the list has those columns.
+    ''' </summary>
+    Public Structure MDIRowStatus
+        Public Count As Integer
+        Public Index As Integer
+        Public IsLOCK As Boolean
+        Public IsAUTH As Boolean
+        Public SupportsLOCK As Boolean
+        Public SupportsAUTH As Boolean
+    End Structure
+
+    Public Function GetActiveMDIRowStatus(table As GridView) As MDIRowStatus
+        Dim status As New MDIRowStatus
+        status.Count = table.RowCount
+        status.Index = If(table.CurrentRow Is Nothing, -1, table.CurrentRow.Index)
+        status.SupportsLOCK = table.Columns.Contains("PR_CLOSE")
+        status.SupportsAUTH = table.Columns.Contains("D_AUTHORISE")
+        If table.CurrentRow IsNot Nothing Then
+            status.IsLOCK = status.SupportsLOCK AndAlso Not IsDBNull(table.CurrentRow.Cells("PR_CLOSE").Value)
+            status.IsAUTH = status.SupportsAUTH AndAlso Not IsDBNull(table.CurrentRow.Cells("D_AUTHORISE").Value)
+        End If
+        Return status
     End Function
 
     Public Function IsMdiFormOpen(type As MDIForm) As Boolean

@@ -4,7 +4,7 @@ Imports System
 
 Imports BCCAS
 
-Imports BCCAS.MDI
+Imports ELSANOR.MDI
 Imports VK.Common
 
 
