@@ -3,7 +3,7 @@ Partial Class FrmMainNew
     Inherits System.Windows.Forms.Form
 
     Public FFrmDebug As FrmDebug
-    Public MdiChildOrder As LinkedList(Of MDI.MDIForm)
+    Public MdiChildOrder As New LinkedList(Of MDI.MDIForm)
 
     Private components As System.ComponentModel.IContainer
     Friend WithEvents menuMain As System.Windows.Forms.MenuStrip
