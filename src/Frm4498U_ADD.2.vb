@@ -15,7 +15,7 @@ Partial Public Class Frm4498U_ADD
     ''' <summary>
     ''' The form starts out editable unless this flag is set.
     ''' </summary>
-    Dim PrReadOnly As Boolean = False
+    Friend PrReadOnly As Boolean = False
 
     Dim _Pr173FZ As Boolean = False    'Параметр для определения формы с функционалом 173-ФЗ или нет
 

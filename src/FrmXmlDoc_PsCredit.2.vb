@@ -8,7 +8,7 @@ Imports ClosedXML.Excel
 Partial Public Class FrmXmlDoc_PsCredit
     Inherits System.Windows.Forms.Form
 
-    Private IsCorrect As Boolean = False
+    Public IsCorrect As Boolean = False
     Private currentTabs As New Dictionary(Of Integer, TabPage)
 
     ''' <summary>

@@ -232,7 +232,7 @@ Partial Module IMPORT_EXPORT_DATA
     End Try
   End Function
 
-  Private Sub ReadTunerData()
+  Friend Sub ReadTunerData()
 
     'Параметры работы с XML - файлами
     Dim strTUNER_DATA As String = ""

@@ -320,7 +320,7 @@ Partial Module VK
     ''' arjProtocolText is filled even when the check fails, so the caller can show it.
     ''' </summary>
     Public Function GetArchiveFileNames(arjArchiveFullName As String, ByRef listFileNames As List(Of String), ByRef arjProtocolText As String) As Boolean
-        Dim filePath As String = StartupPath + "\ARJ32.EXE"
+        Dim filePath As String = BCCAS.Configuration.StartupPath + "\ARJ32.EXE"
 
         arjProtocolText = ""
         listFileNames = New List(Of String)
@@ -331,7 +331,7 @@ Partial Module VK
 
                 With p.StartInfo
                     .FileName = filePath
-                    .WorkingDirectory = StartupPath
+                    .WorkingDirectory = BCCAS.Configuration.StartupPath
                     ' ARJ writes its console output in code page 866, so Cyrillic text in the
                     ' listing decodes correctly.
                     .StandardOutputEncoding = Encoding.GetEncoding(866)
@@ -404,7 +404,7 @@ Partial Module VK
     End Function
 
     Public Function ArchiveFileConversion(arjArchiveFullNameTo As String, arjArchiveFullNameFrom As String) As Boolean
-        Dim filePath As String = StartupPath + "\ARJ32.EXE"
+        Dim filePath As String = BCCAS.Configuration.StartupPath + "\ARJ32.EXE"
 
         Try
             ' File.Delete does not throw when the file is absent, so this fails only if the target
@@ -420,7 +420,7 @@ Partial Module VK
 
                 With p.StartInfo
                     .FileName = filePath
-                    .WorkingDirectory = StartupPath
+                    .WorkingDirectory = BCCAS.Configuration.StartupPath
                     .StandardOutputEncoding = Encoding.GetEncoding(866)
                     ' The target archive comes before the source in the argument list.
                     .Arguments = String.Format("J ""{0}"" ""{1}""", arjArchiveFullNameTo, arjArchiveFullNameFrom)
