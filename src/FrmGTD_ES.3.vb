@@ -22,7 +22,7 @@ Partial Public Class FrmGTD_ES
     End Function
     Public Sub ErrorAdd(ByVal GTD_ARJ_FTS_DETAILS_ID As String, _
                         ByVal filePath As String)
-        Dim strp As New SqlParameter("RC", SqlDbType.Int)
+        Dim strp As New SqlParameter("RC", System.Data.SqlDbType.Int)
         Dim gComm As New SqlClient.SqlCommand
         Dim gComm_ErrorAdd As SqlClient.SqlCommand
         strp.Direction = ParameterDirection.ReturnValue
@@ -389,7 +389,7 @@ Partial Public Class FrmGTD_ES
             gComm.CommandType = CommandType.StoredProcedure
             gComm.CommandText = "GTD_ARJ_FTS_DETAILS_UPDATE"
             gComm.Connection = Common.gConString
-            gComm.Parameters.Add(New SqlParameter("@RC", SqlDbType.Int, 4, ParameterDirection.Output, False, CType(10, Byte), CType(0, Byte), "", DataRowVersion.Current, Nothing))
+            gComm.Parameters.Add(New SqlParameter("@RC", System.Data.SqlDbType.Int, 4, ParameterDirection.Output, False, CType(10, Byte), CType(0, Byte), "", DataRowVersion.Current, Nothing))
             gComm.Parameters.Add(New SqlParameter("@BANK_ID", Common.gBANK_ID))
             gComm.Parameters.Add(New SqlParameter("@GTD_ARJ_FTS_DETAILS_ID", sTempID))
             gComm.Parameters.Add(New SqlParameter("@KVIT_FILEPATH", sFullFileName))

@@ -195,16 +195,16 @@ Partial Class FrmOTСHET_OPLATA_2
             If RadioBtnView.Checked Then
                 'View
                 F = New FrmReportViewer
-                F.Text = "Список платежей (дополнительная форма)"
+                F.Text = Me.Text
                 F.Show()
 
                 ' Print_OPLATA_OTCHET_2 is called on the class, not on F. The argument 0 is used
                 ' for the window and 1 for the printer.
-                FrmReportViewer.Print_OPLATA_OTCHET_2(0)
+                If TypeOf Me Is FrmOTCHET_OPLATA Then FrmReportViewer.Print_OPLATA_OTCHET(0) Else FrmReportViewer.Print_OPLATA_OTCHET_2(0)
 
             Else
                 'Print
-                FrmReportViewer.Print_OPLATA_OTCHET_2(1)
+                If TypeOf Me Is FrmOTCHET_OPLATA Then FrmReportViewer.Print_OPLATA_OTCHET(1) Else FrmReportViewer.Print_OPLATA_OTCHET_2(1)
             End If
 
         Else

@@ -1,7 +1,6 @@
 Imports BCCAS
 Imports BCCAS.Constants
 Imports Microsoft.SqlServer
-Imports Microsoft.SqlServer.Server
 Imports System.Data.SqlTypes
 
 Partial Public Class FrmPDD

@@ -1,6 +1,5 @@
 Imports CrystalDecisions.CrystalReports.Engine
 Imports BCCAS
-Imports Microsoft.SqlServer.Server
 Imports ClosedXML.Excel
 Imports System.Security.Cryptography
 Imports ELSANOR.CommonUI

@@ -69,15 +69,15 @@ Partial Public Class FrmUVED_ALL_173_19_1
             Dim cmd As SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.PS_SELECT_UVED_ALL_173_19_1", CommandType.StoredProcedure)
             With cmd.Parameters
                 .AddWithValue("@BANK_ID", BCCAS.Current.Bank.ID)
-                .AddWithValue("@RESIDENT_ID", IIf(intResidentID > 0, intResidentID, DBNull.Value))
+                .AddWithValue("@RESIDENT_ID", IIf(intResidentID > 0, intResidentID, System.DBNull.Value))
                 .AddWithValue("@STATUS_UVED", shStatusUved)
                 ' CObj gives both branches the type Object. Unlike IIf, If evaluates only the
                 ' branch it picks.
-                .AddWithValue("@DAYS_BEFORE_D_OZHID", If(shDaysBefore >= 0, CObj(shDaysBefore), DBNull.Value))
-                .AddWithValue("@FLAG_173_1_1", IIf(shFlag173_1_1 > 0, shFlag173_1_1, DBNull.Value))
-                .AddWithValue("@FLAG_173_1_2", IIf(shFlag173_1_2 > 0, shFlag173_1_2, DBNull.Value))
-                .AddWithValue("@FLAG_173_1_3_OSN", IIf(shFlag173_1_3_OSN > 0, shFlag173_1_3_OSN, DBNull.Value))
-                .AddWithValue("@FLAG_173_1_3_PROC", IIf(shFlag173_1_3_PROC > 0, shFlag173_1_3_PROC, DBNull.Value))
+                .AddWithValue("@DAYS_BEFORE_D_OZHID", If(shDaysBefore >= 0, CObj(shDaysBefore), System.DBNull.Value))
+                .AddWithValue("@FLAG_173_1_1", IIf(shFlag173_1_1 > 0, shFlag173_1_1, System.DBNull.Value))
+                .AddWithValue("@FLAG_173_1_2", IIf(shFlag173_1_2 > 0, shFlag173_1_2, System.DBNull.Value))
+                .AddWithValue("@FLAG_173_1_3_OSN", IIf(shFlag173_1_3_OSN > 0, shFlag173_1_3_OSN, System.DBNull.Value))
+                .AddWithValue("@FLAG_173_1_3_PROC", IIf(shFlag173_1_3_PROC > 0, shFlag173_1_3_PROC, System.DBNull.Value))
                 ' The PR_ and TYPE_ strings must hold integer text. Otherwise CInt throws into the
                 ' Catch below.
                 .AddWithValue("@PR_REZ", CInt(PR_REZ))
@@ -90,7 +90,7 @@ Partial Public Class FrmUVED_ALL_173_19_1
                 .AddWithValue("@UID", BCCAS.Current.User.UID)
                 ' A blank report name is sent as NULL, and any other name is sent trimmed and
                 ' upper-cased.
-                .AddWithValue("@REPORT_NAME", IIf(NameReport.Trim().Length > 0, NameReport.Trim().ToUpper(), DBNull.Value))
+                .AddWithValue("@REPORT_NAME", IIf(NameReport.Trim().Length > 0, NameReport.Trim().ToUpper(), System.DBNull.Value))
             End With
 
             Dim res As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmd)

@@ -219,16 +219,16 @@ Partial Module VK
         ' Only a group other than the current one is read from the database. The current group
         ' reuses the main form's list.
         If _group_id <> CurrentID.GROUP_ID Then
-            Dim cmd = Sql.NewSqlCommand("dbo.RESIDENTS_SELECT", CommandType.StoredProcedure)
+            Dim cmd = BCCAS.Current.Sql.NewSqlCommand("dbo.RESIDENTS_SELECT", CommandType.StoredProcedure)
             With cmd.Parameters
-                .AddWithValue("@BANK_ID", Bank.ID)
+                .AddWithValue("@BANK_ID", BCCAS.Current.Bank.ID)
                 ' A group id of zero or less is sent as NULL.
                 .AddWithValue("@GROUP_ID", If(_group_id > 0, _group_id, Convert.DBNull.Value))
-                .AddWithValue("@NSET", User.NSet)
+                .AddWithValue("@NSET", BCCAS.Current.User.NSet)
             End With
-            With Sql.ExecuteQuery(cmd)
+            With BCCAS.Security.Sql.ExecuteQuery(cmd)
                 If .Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
-                    Message.Error("Ошибка чтения информации Клиентов Банка.", .Error, "")
+                    BCCAS.Message.Error("Ошибка чтения информации Клиентов Банка.", .Error, "")
                     Return False
                 Else
                     dt = .DT
@@ -552,11 +552,11 @@ Partial Module VK
     ''' </summary>
     Public Function F664GetCurPeriod() As String()
         Dim resPeriod() As String = New String() {"", ""}
-        Dim cmd = Sql.NewSqlCommand("dbo.F664_GET_PERIODS", CommandType.StoredProcedure)
-        cmd.Parameters.AddWithValue("@BANK_ID", Bank.ID)
-        With Sql.ExecuteQuery(cmd)
+        Dim cmd = BCCAS.Current.Sql.NewSqlCommand("dbo.F664_GET_PERIODS", CommandType.StoredProcedure)
+        cmd.Parameters.AddWithValue("@BANK_ID", BCCAS.Current.Bank.ID)
+        With BCCAS.Security.Sql.ExecuteQuery(cmd)
             If .Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
-                Message.Error("Произошла ошибка при считывании информации из базы данных.", .Error, "Определение текущего отчётного периода.")
+                BCCAS.Message.Error("Произошла ошибка при считывании информации из базы данных.", .Error, "Определение текущего отчётного периода.")
             Else
                 If .DT.Rows.Count > 0 Then
                     ' The first row wins where D_BEG <= gBaseDate <= D_REPORT. The upper bound is

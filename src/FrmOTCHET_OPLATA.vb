@@ -1,0 +1,17 @@
+''' <summary>
+''' «Список платежей»: the filter form of FrmOTСHET_OPLATA_2 (its Shared ...ForRep fields are the
+''' filters) printing the main report FrmReportViewer.Print_OPLATA_OTCHET instead of the
+''' additional one.
+''' </summary>
+Public Class FrmOTCHET_OPLATA
+    Inherits FrmOTСHET_OPLATA_2
+
+    ''' <summary>Passport filter of the main report; the form has no passport choice, so it stays "" (all).</summary>
+    Public Shared PS_IDForRep As String = ""
+
+    Public Sub New()
+        MyBase.New()
+        Me.Text = "Список платежей"
+    End Sub
+
+End Class
