@@ -47,7 +47,7 @@ Public Class FrmMDI_RESIDENTS
       ' default.
       If cmbGroups.SelectedValue <> -1 Then cmd.Parameters.AddWithValue("@GROUP_ID", cmbGroups.SelectedValue)
       Dim info = Sql.ExecuteQuery(cmd)
-      If info.Status <> ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка чтения информации о Клиентах Банка.", info.Error, "Клиенты Банка")
+      If info.Status <> ExecuteCommandStatus.Success Then Message.Error("Ошибка чтения информации о Клиентах Банка.", info.Error, "Клиенты Банка")
 
       ' The combo is hidden while it is rebound. Both exits below make it visible again, including
       ' the empty result.
@@ -257,7 +257,7 @@ Public Class FrmMDI_RESIDENTS
 #Region "DELETE"
   Sub Delete() Implements MDI.IMDI.Delete
     If Table.RowCount = 0 Then Exit Sub
-    If Not BCCAS.Message.Question("Вы действительно хотите удалить сведения о Клиенте Банка?", "Удаление Клиента Банка", True) = DialogResult.Yes Then Return
+    If Not Message.Question("Вы действительно хотите удалить сведения о Клиенте Банка?", "Удаление Клиента Банка", True) = DialogResult.Yes Then Return
 
     Dim canIgnore = False, errorMsg As String = Nothing
     Dim status = [Delete](CType(Table.CurrentRow.Cells("RESIDENT_ID").Value, Integer), CType(Table.CurrentRow.Cells("NAMER_FOR_LIST").Value, String), canIgnore, errorMsg)
@@ -267,7 +267,7 @@ Public Class FrmMDI_RESIDENTS
   Sub [Delete](checkedTable As GridView)
     ' One confirmation covers all chosen rows. Each client is then deleted by its own procedure
     ' call.
-    If Not BCCAS.Message.Question("Вы действительно хотите удалить сведения выбранных Клиентов Банка?", "Массовое удаление Клиентов Банка", True) = DialogResult.Yes Then Return
+    If Not Message.Question("Вы действительно хотите удалить сведения выбранных Клиентов Банка?", "Массовое удаление Клиентов Банка", True) = DialogResult.Yes Then Return
 
     Dim cur As Integer = 0, chosen = checkedTable.ChosenRows
     Cursor = Cursors.WaitCursor : Progress.Value = 0 : Progress.Maximum = chosen.Count - 1 : Progress.Visible = True
@@ -424,7 +424,7 @@ Public Class FrmMDI_RESIDENTS
 
   Sub [DeleteCascade]()
     ' The warning states that all information referring to the client is deleted as well.
-    If Table.RowCount = 0 OrElse Not BCCAS.Message.Question("При удалении досье произойдёт удаление сведений о Клиенте Банка и всей ссылающейся на него информации.", "Вы действительно хотите удалить досье Клиента Банка?", "Удаление досье Клиента Банка", True) = DialogResult.Yes Then Return
+    If Table.RowCount = 0 OrElse Not Message.Question("При удалении досье произойдёт удаление сведений о Клиенте Банка и всей ссылающейся на него информации.", "Вы действительно хотите удалить досье Клиента Банка?", "Удаление досье Клиента Банка", True) = DialogResult.Yes Then Return
 
     Dim canIgnore = False, errorMsg As String = Nothing
     Dim status = DeleteCascade(CType(Table.CurrentRow.Cells("RESIDENT_ID").Value, Integer), CType(Table.CurrentRow.Cells("NAMER_FOR_LIST").Value, String), canIgnore, errorMsg)
@@ -434,7 +434,7 @@ Public Class FrmMDI_RESIDENTS
   End Sub
 
   Sub [DeleteCascade](checkedTable As GridView)
-    If Not BCCAS.Message.Question("При удалении досье произойдёт удаление сведений о Клиенте Банка и всей ссылающейся на него информации.", "Вы действительно хотите удалить досье выбранных Клиентов Банка?", "Массовое удаление досье Клиентов Банка", True) = DialogResult.Yes Then Return
+    If Not Message.Question("При удалении досье произойдёт удаление сведений о Клиенте Банка и всей ссылающейся на него информации.", "Вы действительно хотите удалить досье выбранных Клиентов Банка?", "Массовое удаление досье Клиентов Банка", True) = DialogResult.Yes Then Return
 
     Dim cur As Integer = 0, canIgnore = False, chosen = checkedTable.ChosenRows
     Cursor = Cursors.WaitCursor : Progress.Value = 0 : Progress.Maximum = chosen.Count - 1 : Progress.Visible = True
