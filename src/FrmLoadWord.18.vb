@@ -305,7 +305,7 @@ Partial Public Class FrmLoadWord
     ''' Removes line breaks, tabs and Chr(7) after trimming. The ByRef argument itself is left
     ''' unchanged.
     ''' </summary>
-    Public Function DeleteSystemSymbol(ByRef str As String, ByVal prFieldInTable As Boolean) As String
+    Public Function DeleteSystemSymbol(ByRef str As String, Optional ByVal prFieldInTable As Boolean = False) As String
         Dim strTEXT As String = Trim(str)
         strTEXT = Replace(strTEXT, vbCr, "")
         strTEXT = Replace(strTEXT, vbLf, "")

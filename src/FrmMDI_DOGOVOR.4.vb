@@ -108,6 +108,8 @@ Partial Public Class FrmMDI_DOGOVOR
     <Flags()> _
     Public Enum FilterDogovor
         All = 0
+        Empty = All
+        NoFilter = All
 
         NoUK = 8
         UK = 16

@@ -559,7 +559,7 @@ Partial Public Class FrmOplataD
     ''' "7". So "7" applies in every mode and "1" only in "AUTOR". REC is passed on by reference and
     ''' is left untouched when the setting does not match.
     ''' </summary>
-    Private Sub ControlMsg(ByVal Mode As String, ByVal TypeMsg As String, ByVal blnTunerOplataDViewMsg As String, ByRef REC As Boolean)
+    Private Sub ControlMsg(ByVal Mode As String, ByVal TypeMsg As String, ByVal blnTunerOplataDViewMsg As String, Optional ByRef REC As Boolean = False)
         'Открытияе формы
         Select Case Mode
             Case "ADD"

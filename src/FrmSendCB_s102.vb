@@ -38,6 +38,12 @@ Public Class FrmSendCB_s102
     ''' </summary>
     ''' <param name="pTYPE_PS">= 0 - контракты
     ''' = 1 - кредитные договоры</param>
+    ''' <summary>TYPE_PS of the form: VBK of contracts (0) or of credit agreements (1).</summary>
+    Public Enum Sign_s102 As Integer
+        s1102_011 = 0
+        s401_020 = 1
+    End Enum
+
     Public Sub New(pTYPE_PS As Integer)
         InitializeComponent()
         TYPE_PS = pTYPE_PS

@@ -74,6 +74,12 @@ Public Class FrmSendCB_s10a
     ''' VBK_Type 0 means contracts and any other value means loan agreements. It selects the titles,
     ''' file prefix and generators, and it is passed to every stored procedure.
     ''' </summary>
+    ''' <summary>VBK_Type of the form: contracts (0) or credit agreements (1).</summary>
+    Public Enum VB_locate As Integer
+        Contract = 0
+        Credit = 1
+    End Enum
+
     Sub New(ByVal VBK_Type As Integer)
 
         ' Этот вызов является обязательным для конструктора.

@@ -12,7 +12,7 @@ Partial Public Class FrmXMLLoad
 
     Public Structure OPL_ID
         Dim RESIDENT_ID As Integer
-        Dim qg As Integer
+        Dim OplId As Integer
         Dim NPP As Integer
     End Structure
 

@@ -349,7 +349,7 @@ Partial Module IMPORT_EXPORT_DATA
     ''' <summary>
     ''' Writes the message, then the detail on its own tab-indented line.
     ''' </summary>
-    Public Sub WriteError(ByVal sw As System.IO.StreamWriter, ByVal str As String, ByVal ex As String)
+    Public Sub WriteError(ByVal sw As System.IO.StreamWriter, ByVal str As String, Optional ByVal ex As String = "")
         WriteRow(sw, str)
         WriteTab(sw)
         WriteRow(sw, ex)

@@ -25,8 +25,8 @@ Module REFRESH
     ''' </summary>
     Public Sub FindInCmb(ByRef MyCmb As Object,
                          ByVal VisibleChkRegistr As Boolean,
-                         ByVal VisibleChkDetailFind As Boolean,
-                         ByVal sObjectFind As String,
+                         Optional ByVal VisibleChkDetailFind As Boolean = False,
+                         Optional ByVal sObjectFind As String = "",
                          Optional ByVal DS_Residents As DataSet = Nothing)
 
         Dim FindForm As New FrmFindInCmb
