@@ -1,5 +1,5 @@
 ' Stands in for the platform library BCCAS: the session context. The platform's sign-in is not rebuilt:
-' the session signs in from its settings (see Settings.vb) and loads the bank and the user's banks from the
+' the session signs in from its settings (see SignInSettings.vb) and loads the bank and the user's banks from the
 ' database; when the database cannot be reached the fields keep plain defaults from the settings.
 ' Current.Bank, .User, .Inifile and .Application are instances of BCCAS.Bank, Security.User, BCCAS.Inifile
 ' and Application.ApplicationInfo, whose members are shared, and Current.Sql passes on to Security.Sql: so "Bank.ID",
@@ -93,8 +93,8 @@ Namespace BCCAS
             SyncLock _lock
                 If Bank IsNot Nothing Then Return
                 SignInDate = System.DateTime.Today
-                Dim newBank As New Bank(Settings.IntValue("BankID", 1))
-                Dim newUser As New Security.User(Settings.IntValue("UserID", 1), Settings.Value("Login", ""), Settings.BoolValue("IsAudit"))
+                Dim newBank As New Bank(SignInSettings.IntValue("BankID", 1))
+                Dim newUser As New Security.User(SignInSettings.IntValue("UserID", 1), SignInSettings.Value("Login", ""), SignInSettings.BoolValue("IsAudit"))
                 newUser.BanksList = New List(Of Integer) From {newBank.BankID}
 
                 If newBank.Load() Then

@@ -246,12 +246,12 @@ Namespace BCCAS.Security
 
     ''' <summary>Where the session's database is and how long its commands may take.</summary>
     Public Class ConnectionParameters
-        Public ReadOnly Property Server As String = Settings.Value("Server", "127.0.0.1,1433")
-        Public ReadOnly Property DataBase As String = Settings.Value("Database", "BCC_2240")
-        Public ReadOnly Property Login As String = Settings.Value("Login", "")
-        Public ReadOnly Property Password As String = Settings.Value("Password", "")
-        Public ReadOnly Property ConnectTimeout As Integer = Settings.IntValue("ConnectTimeout", 15)
-        Public ReadOnly Property ExecuteTimeout As Integer = Settings.IntValue("ExecuteTimeout", 30)
+        Public ReadOnly Property Server As String = SignInSettings.Value("Server", "127.0.0.1,1433")
+        Public ReadOnly Property DataBase As String = SignInSettings.Value("Database", "BCC_2240")
+        Public ReadOnly Property Login As String = SignInSettings.Value("Login", "")
+        Public ReadOnly Property Password As String = SignInSettings.Value("Password", "")
+        Public ReadOnly Property ConnectTimeout As Integer = SignInSettings.IntValue("ConnectTimeout", 15)
+        Public ReadOnly Property ExecuteTimeout As Integer = SignInSettings.IntValue("ExecuteTimeout", 30)
 
         Friend ReadOnly Property ConnectionString As String
             Get
@@ -355,7 +355,7 @@ Namespace BCCAS.Security
 
         Public Shared ReadOnly Property NSet As Integer
             Get
-                Return Settings.IntValue("NSet", 1)
+                Return SignInSettings.IntValue("NSet", 1)
             End Get
         End Property
 

@@ -48,6 +48,7 @@ Namespace BCCAS.Data
             Number2
             Num2
             NumericFormat2Delimetr
+            FormatNumber
             Num3Digits
             Number
             Numeric
@@ -94,7 +95,7 @@ Namespace BCCAS.Data
                 Case StyleFormat.DateYearMonthDay, StyleFormat.DateYYYYMMDD
                     Return "yyyy.MM.dd"
                 Case StyleFormat.Money, StyleFormat.MoneyString, StyleFormat.Currency, StyleFormat.Decimal, StyleFormat.Float, StyleFormat.BigNumber,
-                     StyleFormat.Number2, StyleFormat.Num2, StyleFormat.NumericFormat2Delimetr
+                     StyleFormat.Number2, StyleFormat.Num2, StyleFormat.NumericFormat2Delimetr, StyleFormat.FormatNumber
                     Return "#,##0.00"
                 Case StyleFormat.Num3Digits
                     Return "#,##0.000"

@@ -4,7 +4,7 @@
 Imports System.Configuration
 
 Namespace BCCAS
-    Friend Module Settings
+    Friend Module SignInSettings
 
         Friend Function Value(name As String, defaultValue As String) As String
             Dim env As String = Environment.GetEnvironmentVariable("BCCAS_" & name.ToUpperInvariant())
