@@ -107,12 +107,24 @@ Namespace BCCAS.Security
         Friend Sub New()
         End Sub
 
-        Public Shared ReadOnly Property Parameters As New ConnectionParameters()
-        Private Shared _connection As SqlConnection
+        ''' <summary>The connection settings, read afresh on each use.</summary>
+        Public Shared ReadOnly Property Parameters As ConnectionParameters
+            Get
+                Return New ConnectionParameters()
+            End Get
+        End Property
 
+        Private Shared _connection As SqlConnection
+        Private Shared _connectionString As String
+
+        ''' <summary>The session's one connection; made anew only when the settings have changed while it was closed.</summary>
         Public Shared ReadOnly Property Connection As SqlConnection
             Get
-                If _connection Is Nothing Then _connection = New SqlConnection(Parameters.ConnectionString)
+                Dim connectionString As String = Parameters.ConnectionString
+                If _connection Is Nothing OrElse (connectionString <> _connectionString AndAlso _connection.State = ConnectionState.Closed) Then
+                    _connection = New SqlConnection(connectionString)
+                    _connectionString = connectionString
+                End If
                 Return _connection
             End Get
         End Property
