@@ -3,6 +3,7 @@ Imports BCCAS.Security
 Imports System.Windows.Forms
 Imports System.ComponentModel
 Imports BCCAS
+Imports Message = BCCAS.Message
 
 Public Class FrmMDI_RESIDENTS
   Implements MDI.IMDI

@@ -36,6 +36,8 @@ Public Class DatabaseFixture
         If Not listening.WaitOne(30000) Then Throw New TimeoutException("The database stand-in did not start: " & exe)
         Environment.SetEnvironmentVariable("BCCAS_SERVER", Server)
         Environment.SetEnvironmentVariable("BCCAS_DATABASE", DataBase)
+        Environment.SetEnvironmentVariable("BCCAS_LOGIN", "user")
+        Environment.SetEnvironmentVariable("BCCAS_PASSWORD", "user")
     End Sub
 
     ''' <summary>A connection string built the way the program builds its own (SQL login).</summary>
