@@ -1,6 +1,7 @@
 Imports System.Data.OleDb
 Imports System.Data
 Imports System.Threading
+Imports BCCAS
 Partial Public Class FrmOTCHET_PS_EXCEL
     Inherits System.Windows.Forms.Form
     Private Sub PS_WORK()
@@ -37,7 +38,7 @@ Partial Public Class FrmOTCHET_PS_EXCEL
 
         sSqlz = _
             "EXECUTE PS_RPT_PS_WORK " _
-                & "@UID                = " & SOLTENOR.Current.User.UID.ToString() & ", " _
+                & "@UID                = " & BCCAS.Current.User.UID.ToString() & ", " _
                 & "@BANK_ID            = " & IIf(ChkAllBanks.Checked = True, "NULL", gBANK_ID.ToString()).ToString & ", " _
                 & " @NSET               = '" & Common.gUserNSet & "', " _
                 & " @RESIDENT_ID        = " & sKodResidents & ", " _
@@ -87,12 +88,12 @@ Partial Public Class FrmOTCHET_PS_EXCEL
             ' Excel 12 (2007)
             Try
                 If StrToDouble(oExcel.Version.Trim()) >= 12 Then
-                    ExcelExt = "xlsx"
+                    VK.ExcelExt = "xlsx"
                 End If
             Catch e2 As Exception
-                ExcelExt = "xls"
+                VK.ExcelExt = "xls"
             End Try
-            If ExcelExt = "xls" Then
+            If VK.ExcelExt = "xls" Then
                 If xRowMAX > 65536 Then
                     DS_local.Reset()
                     DS_local.Clear()

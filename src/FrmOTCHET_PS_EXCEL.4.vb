@@ -1,8 +1,8 @@
 Imports VB = Microsoft.VisualBasic
 Imports System.io
 Imports System
-Imports SOLTENOR.Data
-Imports SOLTENOR
+Imports BCCAS.Data
+Imports BCCAS
 
 
 Partial Public Class FrmOTCHET_PS_EXCEL
@@ -49,7 +49,7 @@ Partial Public Class FrmOTCHET_PS_EXCEL
         ' Only @P_NSET, @P_VID_KONTR and @P_KVALK are bound as parameters. Every other value is
         ' written into the command text. An empty date box becomes the literal NULL, so that bound
         ' of the range is not applied.
-        sSQL = "EXECUTE PS_RPT_PS_TO_CLOSE @UID                = " & SOLTENOR.Current.User.UID.ToString & _
+        sSQL = "EXECUTE PS_RPT_PS_TO_CLOSE @UID                = " & BCCAS.Current.User.UID.ToString & _
                                          ", @BANK_ID            = " & IIf(ChkAllBanks.Checked = True, "NULL", gBANK_ID.ToString()).ToString & _
                                          ",  @NSET               = @P_NSET" & _
                                          ",  @RESIDENT_ID        = " & KOD_RESIDENT & _
@@ -109,13 +109,13 @@ Partial Public Class FrmOTCHET_PS_EXCEL
                 ' Excel 12 and later get xlsx. If the version cannot be read or parsed, xls is
                 ' used.
                 If StrToDouble(Excel.Version.Trim) >= 12.0 Then
-                    ExcelExt = "xlsx"
+                    VK.ExcelExt = "xlsx"
                 End If
             Catch exp As System.Exception
-                ExcelExt = "xls"
+                VK.ExcelExt = "xls"
             End Try
 
-            If ExcelExt = "xls" Then
+            If VK.ExcelExt = "xls" Then
                 ' The xls format holds at most 65,536 rows per sheet.
                 If rowCount > 65536 Then
                     adoDataBase.Reset()

@@ -23,7 +23,7 @@ Partial Public Class FrmPS_SALDO
             ' An empty result is caught here, before Excel is started, so no blank workbook is
             ' ever opened.
             If CountRez = 0 Then
-                SOLTENOR.Message.Information("Информация не найдена по указанным условиям отбора информации.", "Измените условия отбора информации.", Me.Text)
+                BCCAS.Message.Information("Информация не найдена по указанным условиям отбора информации.", "Измените условия отбора информации.", Me.Text)
                 Exit Sub
             End If
 
@@ -36,7 +36,7 @@ Partial Public Class FrmPS_SALDO
                 m_excel = CreateObject("Excel.Application")
             Catch ex As Exception
                 m_excel = Nothing
-                SOLTENOR.Message.Information("На Вашем компьютере не установлен Microsoft Excel.", Me.Text)
+                BCCAS.Message.Information("На Вашем компьютере не установлен Microsoft Excel.", Me.Text)
                 Exit Sub
             End Try
             Dim i_err As Integer
@@ -46,14 +46,14 @@ Partial Public Class FrmPS_SALDO
             Try
                 ' Version 12 and above is taken as the xlsx format. If reading or parsing the
                 ' version throws, the legacy xls format is assumed.
-                If StrToDouble(m_excel.Version.Trim) >= 12 Then ExcelExt = "xlsx"
+                If StrToDouble(m_excel.Version.Trim) >= 12 Then VK.ExcelExt = "xlsx"
             Catch ex As Exception
-                ExcelExt = "xls"
+                VK.ExcelExt = "xls"
             End Try
             ' The legacy format is limited to 65,536 rows per sheet, so larger results are refused
             ' before any workbook is created.
-            If ExcelExt = "xls" AndAlso Row_max > 65536 Then
-                SOLTENOR.Message.Information("Количество строк, возвращенных запросом, превышает 65 536." & vbCrLf & "MS Excel имеет ограничение - не более 65 536 строк.", "Укажите дополнительные условия для уменьшения количества строк, возвращаемых запросом.", Me.Text)
+            If VK.ExcelExt = "xls" AndAlso Row_max > 65536 Then
+                BCCAS.Message.Information("Количество строк, возвращенных запросом, превышает 65 536." & vbCrLf & "MS Excel имеет ограничение - не более 65 536 строк.", "Укажите дополнительные условия для уменьшения количества строк, возвращаемых запросом.", Me.Text)
                 Exit Sub
             End If
 

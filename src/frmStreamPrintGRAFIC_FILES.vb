@@ -308,7 +308,7 @@ Public Class FrmStreamPrintGRAFIC_FILES
         Dim NameDoc As String = ""
 
         If Not Me.ChkPrintToPrinter.Checked And Not Me.ChkPrintToFile.Checked Then
-            SOLTENOR.Message.Information("Выберите способ печати.", Me.Text)
+            BCCAS.Message.Information("Выберите способ печати.", Me.Text)
             ChkPrintToPrinter.Focus()
             Exit Sub
         End If
@@ -349,7 +349,7 @@ Public Class FrmStreamPrintGRAFIC_FILES
         Next
 
         If Me.Count = 0 Or i = 0 Then
-            SOLTENOR.Message.Information("Не выбраны документы для печати.", Me.Text)
+            BCCAS.Message.Information("Не выбраны документы для печати.", Me.Text)
             Exit Sub
         End If
 
@@ -744,7 +744,7 @@ Public Class FrmStreamPrintGRAFIC_FILES
     End Sub
 
     Private Sub btnFindG_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindG.Click
-        Call REFRESH.FindInCmb(CObj(Me.cmbGroups), False, False, "", Nothing)
+        Call ELSANOR.REFRESH.FindInCmb(CObj(Me.cmbGroups), False, False, "", Nothing)
     End Sub
 
     Private Sub cmbPS_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbPS.KeyDown
@@ -880,15 +880,15 @@ Public Class FrmStreamPrintGRAFIC_FILES
     End Sub
 
     Private Sub btnFindDogovor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindDogovor.Click
-        Call REFRESH.FindInCmb(CObj(Me.cmbDOGOVOR), False, False, "", Nothing)
+        Call ELSANOR.REFRESH.FindInCmb(CObj(Me.cmbDOGOVOR), False, False, "", Nothing)
     End Sub
 
     Private Sub btnFindPS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindPS.Click
-        Call REFRESH.FindInCmb(CObj(Me.cmbPS), False, False, "", Nothing)
+        Call ELSANOR.REFRESH.FindInCmb(CObj(Me.cmbPS), False, False, "", Nothing)
     End Sub
 
     Private Sub btnFindResident_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindResident.Click
-        Call REFRESH.FindInCmb(CObj(Me.cmbResidents), True, True, "RESIDENT", Nothing)
+        Call ELSANOR.REFRESH.FindInCmb(CObj(Me.cmbResidents), True, True, "RESIDENT", Nothing)
     End Sub
 
 #Region "Write Protokol"
@@ -987,7 +987,7 @@ Public Class FrmStreamPrintGRAFIC_FILES
                     PathToFile = File
                     VK.ShowByViewerFromReestr(PathToFile, Me.Handle, False)
                 Else
-                    SOLTENOR.Message.Error(Msg, "")
+                    BCCAS.Message.Error(Msg, "")
                 End If
 
             Case "3" ' URL
