@@ -247,9 +247,9 @@ Partial Public Class FrmReportViewer
         ' With blnPrintDuplex off, one-sided printing is forced. With it on, the printer's default
         ' duplex setting is used.
         If Not [GLOBAL].blnPrintDuplex Then
-            report.PrintOptions.PrinterDuplex = printDuplex.printSimplex 'Устанавливаем режим одностороней печати 
+            report.PrintOptions.PrinterDuplex = CrystalDecisions.Shared.PrinterDuplex.Simplex 'Устанавливаем режим одностороней печати 
         Else
-            report.PrintOptions.PrinterDuplex = printDuplex.printDefault
+            report.PrintOptions.PrinterDuplex = CrystalDecisions.Shared.PrinterDuplex.Default
         End If
 
         Select Case TypePrint
