@@ -1,6 +1,9 @@
 Imports System.IO
+Imports DocumentFormat.OpenXml.Packaging
+Imports W = DocumentFormat.OpenXml.Wordprocessing
 
-' The program's settings file, kept through Module INIFILES (GetPrivateIni / SetPrivateIni).
+' The program's settings file, kept through Module INIFILES (GetPrivateIni / SetPrivateIni), and its
+' letters, Word templates filled through Module GALDELIX.
 Public Class OfficeTests
 
     Private Shared Function NewIniFile() As String
@@ -36,6 +39,56 @@ Public Class OfficeTests
             ELSANOR.INIFILES.SetPrivateIni("VK", "PRIM", New String("x"c, 300), file)
             Assert.Equal(New String("x"c, 254), ELSANOR.INIFILES.GetPrivateIni("VK", "PRIM", file))
             Assert.Equal("", ELSANOR.INIFILES.GetPrivateIni("VK", "PRIM", NewIniFile()))
+        Finally
+            IO.File.Delete(file)
+        End Try
+    End Sub
+
+    ' A Word letter template as the FrmUVED_* letter jobs keep it (.DOC holding an Open XML document).
+    Private Shared Function NewTemplate(ParamArray paragraphs() As String) As String
+        Dim file As String = Path.Combine(Path.GetTempPath(), "TEMPLATE_UVED_" & Guid.NewGuid().ToString("N") & ".DOC")
+        Using doc As WordprocessingDocument = WordprocessingDocument.Create(file, DocumentFormat.OpenXml.WordprocessingDocumentType.Document)
+            doc.AddMainDocumentPart().Document = New W.Document(New W.Body(paragraphs.Select(Function(p) New W.Paragraph(New W.Run(New W.Text(p))))))
+        End Using
+        Return file
+    End Function
+
+    Private Shared Function DocumentText(ByVal file As String) As String()
+        Using doc As WordprocessingDocument = WordprocessingDocument.Open(file, False)
+            Return doc.MainDocumentPart.Document.Body.Elements(Of W.Paragraph)().Select(Function(p) p.InnerText).ToArray()
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub LetterJob_FillsThePlaceholdersOfTheWordTemplate()
+        Dim file As String = NewTemplate("[полное наименование банка], [почтовый адрес банка]", "Клиент [ИНН клиента], ИНН [ИНН клиента]", "[почтовый адрес клиента]")
+        Try
+            ' The letter forms dimension one slot more than they fill: the last one is never read.
+            Dim repl(4) As ELSANOR.[GLOBAL].StructReplWord
+            repl(0).FindString = "[полное наименование банка]" : repl(0).ReplString = "АО Банк"
+            repl(1).FindString = "[почтовый адрес банка]" : repl(1).ReplString = "Москва"
+            repl(2).FindString = "[ИНН клиента]" : repl(2).ReplString = "7701234567"
+            ' Longer than Word's 255-character replacement: each match is overwritten in turn.
+            repl(3).FindString = "[почтовый адрес клиента]" : repl(3).ReplString = New String("д"c, 300)
+            repl(4).FindString = "[полное наименование банка]" : repl(4).ReplString = "not used"
+
+            Assert.Equal(0, ELSANOR.GALDELIX.ReplaceInWordDocStruct(file, repl, False))
+
+            Assert.Equal(New String() {"АО Банк, Москва", "Клиент 7701234567, ИНН 7701234567", New String("д"c, 300)}, DocumentText(file))
+        Finally
+            IO.File.Delete(file)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ReplaceInWordDocStruct_ReportsAMissingFileAndASingleSlotArray()
+        Dim repl(1) As ELSANOR.[GLOBAL].StructReplWord
+        repl(0).FindString = "[текущая дата]" : repl(0).ReplString = "01.02.2021"
+        Assert.Equal(5, ELSANOR.GALDELIX.ReplaceInWordDocStruct(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".DOC"), repl, False))
+        Dim file As String = NewTemplate("[текущая дата]")
+        Try
+            Assert.Equal(2, ELSANOR.GALDELIX.ReplaceInWordDocStruct(file, New ELSANOR.[GLOBAL].StructReplWord(0) {}, False))
+            Assert.Equal(New String() {"[текущая дата]"}, DocumentText(file))
         Finally
             IO.File.Delete(file)
         End Try
