@@ -326,6 +326,8 @@ Namespace WordAutomation
                 Return map.Text.ToString(s, System.Math.Min([End], map.Text.Length) - s)
             End Get
             Set(ByVal value As String)
+                ' Writing back the text read (a ByRef argument copied back) changes nothing.
+                If If(value, "") = Text Then Return
                 Dim map As New TextMap(m_doc.Body)
                 map.Replace(Start, [End], If(value, ""))
                 [End] = Start + If(value, "").Length
@@ -769,7 +771,12 @@ Namespace WordAutomation
                 Return String.Join(vbCr, parts) & vbCr & Chr(7)
             End Get
             Set(ByVal value As String)
-                Cell.Fill(m_cell, If(value, ""))
+                ' Writing back the text read (a ByRef argument copied back) changes nothing; an
+                ' end-of-cell mark at the end of the text is not part of the content.
+                If If(value, "") = Text Then Return
+                Dim content As String = If(value, "")
+                If content.EndsWith(vbCr & Chr(7)) Then content = content.Substring(0, content.Length - 2)
+                Cell.Fill(m_cell, content)
             End Set
         End Property
     End Class
