@@ -22,10 +22,6 @@ Partial Public Class DOGOVOR_KR_REPORT_DS
     Partial Public Class DOGOVOR_SELECT_LIST_PSDataTable
         Inherits Global.System.Data.TypedTableBase(Of DOGOVOR_SELECT_LIST_PSRow)
         
-        Private column_SUB As Global.System.Data.DataColumn
-        
-        Private column_REGION As Global.System.Data.DataColumn
-        
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
         Public Sub New()
@@ -235,6 +231,22 @@ Partial Public Class DOGOVOR_KR_REPORT_DS
         Public ReadOnly Property DGRColumn() As Global.System.Data.DataColumn
             Get
                 Return Me.columnDGR
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property SUBColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnSUB
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public ReadOnly Property REGIONColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnREGION
             End Get
         End Property
         
@@ -651,22 +663,6 @@ Partial Public Class DOGOVOR_KR_REPORT_DS
         Public ReadOnly Property KODSColumn() As Global.System.Data.DataColumn
             Get
                 Return Me.columnKODS
-            End Get
-        End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
-        Public ReadOnly Property SUBColumn() As Global.System.Data.DataColumn
-            Get
-                Return Me.columnSUB
-            End Get
-        End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
-        Public ReadOnly Property REGIONColumn() As Global.System.Data.DataColumn
-            Get
-                Return Me.columnREGION
             End Get
         End Property
         

@@ -19,10 +19,6 @@ Partial Public Class DOGOVOR_REPORT_DS
     Partial Public Class DOGOVOR_SELECT_LIST_PSDataTable
         Inherits Global.System.Data.TypedTableBase(Of DOGOVOR_SELECT_LIST_PSRow)
         
-        Private column_SUB As Global.System.Data.DataColumn
-        
-        Private column_REGION As Global.System.Data.DataColumn
-        
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
         Public Sub New()

@@ -25,10 +25,6 @@ Partial Public Class DSetSELNEZO
     Partial Public Class U_PSDataTable
         Inherits Global.System.Data.TypedTableBase(Of U_PSRow)
         
-        Private column_SUB As Global.System.Data.DataColumn
-        
-        Private column_REGION As Global.System.Data.DataColumn
-        
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
         Public Sub New()

@@ -7,10 +7,6 @@ Partial Public Class PS_Contract_138I_DS
     Partial Public Class PS_SELECT_PRINTDataTable
         Inherits Global.System.Data.TypedTableBase(Of PS_SELECT_PRINTRow)
         
-        Private column_SUB As Global.System.Data.DataColumn
-        
-        Private column_REGION As Global.System.Data.DataColumn
-        
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
         Friend Sub New(ByVal table As Global.System.Data.DataTable)
@@ -1080,8 +1076,6 @@ Partial Public Class PS_Contract_138I_DS
         Private columnNAMES As Global.System.Data.DataColumn
         
         Private columnNAME_TYPE As Global.System.Data.DataColumn
-        
-        Private column_REGION As Global.System.Data.DataColumn
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _

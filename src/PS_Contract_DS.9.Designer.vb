@@ -368,10 +368,6 @@ Partial Public Class PS_Contract_DS
         
         Private columnP_DOCUMENT_DATE_PRINT As Global.System.Data.DataColumn
         
-        Private column_SUB As Global.System.Data.DataColumn
-        
-        Private column_REGION As Global.System.Data.DataColumn
-        
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
         Public Sub New()
@@ -1537,8 +1533,6 @@ Partial Public Class PS_Contract_DS
     
     Partial Public Class IN_PART_SELECT_BY_PSDataTable
         Inherits Global.System.Data.TypedTableBase(Of IN_PART_SELECT_BY_PSRow)
-        
-        Private column_REGION As Global.System.Data.DataColumn
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _

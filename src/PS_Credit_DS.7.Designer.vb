@@ -19,10 +19,6 @@ Partial Public Class PS_Credit_DS
     Partial Public Class PS_SELECT_PRINTDataTable
         Inherits Global.System.Data.TypedTableBase(Of PS_SELECT_PRINTRow)
         
-        Private column_SUB As Global.System.Data.DataColumn
-        
-        Private column_REGION As Global.System.Data.DataColumn
-        
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
         Public Sub New()
@@ -1415,8 +1411,6 @@ Partial Public Class PS_Credit_DS
         Private columnNAMES As Global.System.Data.DataColumn
         
         Private columnNAME_TYPE As Global.System.Data.DataColumn
-        
-        Private column_REGION As Global.System.Data.DataColumn
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _

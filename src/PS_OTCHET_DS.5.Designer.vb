@@ -13,10 +13,6 @@ Partial Public Class PS_OTCHET_DS
     Partial Public Class OTCHET_PSDataTable
         Inherits Global.System.Data.TypedTableBase(Of OTCHET_PSRow)
         
-        Private column_SUB As Global.System.Data.DataColumn
-        
-        Private column_REGION As Global.System.Data.DataColumn
-        
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
         Public ReadOnly Property D_LOADColumn() As Global.System.Data.DataColumn

@@ -816,10 +816,6 @@ Partial Public Class PS_REPORT_CREDIT_DS
         
         Private columnF1_7_2_KOD_DAYS As Global.System.Data.DataColumn
         
-        Private column_SUB As Global.System.Data.DataColumn
-        
-        Private column_REGION As Global.System.Data.DataColumn
-        
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
         Public Sub New()
@@ -2289,14 +2285,6 @@ Partial Public Class PS_REPORT_CREDIT_DS
         End Property
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
-        Public ReadOnly Property _REGIONColumn() As Global.System.Data.DataColumn
-            Get
-                Return Me.column_REGION
-            End Get
-        End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0"),  _
          Global.System.ComponentModel.Browsable(false)>  _
         Public ReadOnly Property Count() As Integer
@@ -2511,8 +2499,6 @@ Partial Public Class PS_REPORT_CREDIT_DS
         Private columnNAMES As Global.System.Data.DataColumn
         
         Private columnNAME_TYPE As Global.System.Data.DataColumn
-        
-        Private column_REGION As Global.System.Data.DataColumn
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
@@ -2927,14 +2913,6 @@ Partial Public Class PS_REPORT_CREDIT_DS
         End Property
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
-        Public ReadOnly Property _REGIONColumn() As Global.System.Data.DataColumn
-            Get
-                Return Me.column_REGION
-            End Get
-        End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0"),  _
          Global.System.ComponentModel.Browsable(false)>  _
         Public ReadOnly Property Count() As Integer
@@ -3113,7 +3091,7 @@ Partial Public Class PS_REPORT_CREDIT_DS
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
-        Public Property REGION() As String
+        Public Property _REGION() As String
             Get
                 Try 
                     Return CType(Me(Me.tableIN_PART_SELECT_BY_PS.REGIONColumn),String)
@@ -3693,21 +3671,6 @@ Partial Public Class PS_REPORT_CREDIT_DS
             End Get
             Set
                 Me(Me.tableIN_PART_SELECT_BY_PS.NAME_TYPEColumn) = value
-            End Set
-        End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
-        Public Property _REGION() As String
-            Get
-                Try 
-                    Return CType(Me(Me.tableIN_PART_SELECT_BY_PS._REGIONColumn),String)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("Значение для столбца '_REGION' в таблице 'IN_PART_SELECT_BY_PS' равно DBNull.", e)
-                End Try
-            End Get
-            Set
-                Me(Me.tableIN_PART_SELECT_BY_PS._REGIONColumn) = value
             End Set
         End Property
     End Class

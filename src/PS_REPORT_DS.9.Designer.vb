@@ -159,10 +159,6 @@ Partial Public Class PS_REPORT_DS
     Partial Public Class PS_SELECT_BY_IDDataTable
         Inherits Global.System.Data.TypedTableBase(Of PS_SELECT_BY_IDRow)
         
-        Private column_SUB As Global.System.Data.DataColumn
-        
-        Private column_REGION As Global.System.Data.DataColumn
-        
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
         Public ReadOnly Property F2_R67_SUM___F2_R9_4_SUMColumn() As Global.System.Data.DataColumn
@@ -1132,14 +1128,6 @@ Partial Public Class PS_REPORT_DS
         End Property
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
-        Public ReadOnly Property _REGIONColumn() As Global.System.Data.DataColumn
-            Get
-                Return Me.column_REGION
-            End Get
-        End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0"),  _
          Global.System.ComponentModel.Browsable(false)>  _
         Public ReadOnly Property Count() As Integer
@@ -1246,8 +1234,6 @@ Partial Public Class PS_REPORT_DS
     
     Partial Public Class IN_PART_SELECT_BY_PSDataTable
         Inherits Global.System.Data.TypedTableBase(Of IN_PART_SELECT_BY_PSRow)
-        
-        Private column_REGION As Global.System.Data.DataColumn
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
@@ -1662,14 +1648,6 @@ Partial Public Class PS_REPORT_DS
         End Property
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
-        Public ReadOnly Property _REGIONColumn() As Global.System.Data.DataColumn
-            Get
-                Return Me.column_REGION
-            End Get
-        End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0"),  _
          Global.System.ComponentModel.Browsable(false)>  _
         Public ReadOnly Property Count() As Integer
@@ -1848,7 +1826,7 @@ Partial Public Class PS_REPORT_DS
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
-        Public Property REGION() As String
+        Public Property _REGION() As String
             Get
                 Try 
                     Return CType(Me(Me.tableIN_PART_SELECT_BY_PS.REGIONColumn),String)
@@ -2428,21 +2406,6 @@ Partial Public Class PS_REPORT_DS
             End Get
             Set
                 Me(Me.tableIN_PART_SELECT_BY_PS.NAME_TYPEColumn) = value
-            End Set
-        End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
-        Public Property _REGION() As String
-            Get
-                Try 
-                    Return CType(Me(Me.tableIN_PART_SELECT_BY_PS._REGIONColumn),String)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("Значение для столбца '_REGION' в таблице 'IN_PART_SELECT_BY_PS' равно DBNull.", e)
-                End Try
-            End Get
-            Set
-                Me(Me.tableIN_PART_SELECT_BY_PS._REGIONColumn) = value
             End Set
         End Property
     End Class

@@ -124,8 +124,6 @@ Partial Public Class VBK_CONTRACT_138I_181I_DS
         
         Private columnNAME_TYPE As Global.System.Data.DataColumn
         
-        Private column_REGION As Global.System.Data.DataColumn
-        
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
         Public Sub New()
@@ -595,10 +593,6 @@ Partial Public Class VBK_CONTRACT_138I_181I_DS
     
     Partial Public Class PS_SELECT_BY_IDDataTable
         Inherits Global.System.Data.TypedTableBase(Of PS_SELECT_BY_IDRow)
-        
-        Private column_SUB As Global.System.Data.DataColumn
-        
-        Private column_REGION As Global.System.Data.DataColumn
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
@@ -2322,10 +2316,6 @@ Partial Public Class VBK_CONTRACT_138I_181I_DS
         Private columnP_KODS_PRINT As Global.System.Data.DataColumn
         
         Private columnDOGOVOR_SUMK_CR As Global.System.Data.DataColumn
-        
-        Private column_SUB As Global.System.Data.DataColumn
-        
-        Private column_REGION As Global.System.Data.DataColumn
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _

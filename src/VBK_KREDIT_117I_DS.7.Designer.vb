@@ -13,10 +13,6 @@ Partial Public Class VBK_KREDIT_117I_DS
     Partial Public Class PS_SELECT_PRINTDataTable
         Inherits Global.System.Data.TypedTableBase(Of PS_SELECT_PRINTRow)
         
-        Private column_SUB As Global.System.Data.DataColumn
-        
-        Private column_REGION As Global.System.Data.DataColumn
-        
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
         Public Sub New()
@@ -910,14 +906,6 @@ Partial Public Class VBK_KREDIT_117I_DS
         End Property
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
-        Public ReadOnly Property _REGIONColumn() As Global.System.Data.DataColumn
-            Get
-                Return Me.column_REGION
-            End Get
-        End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0"),  _
          Global.System.ComponentModel.Browsable(false)>  _
         Public ReadOnly Property Count() As Integer
@@ -1146,8 +1134,6 @@ Partial Public Class VBK_KREDIT_117I_DS
         Private columnNAMES As Global.System.Data.DataColumn
         
         Private columnNAME_TYPE As Global.System.Data.DataColumn
-        
-        Private column_REGION As Global.System.Data.DataColumn
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
@@ -1562,14 +1548,6 @@ Partial Public Class VBK_KREDIT_117I_DS
         End Property
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
-        Public ReadOnly Property _REGIONColumn() As Global.System.Data.DataColumn
-            Get
-                Return Me.column_REGION
-            End Get
-        End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0"),  _
          Global.System.ComponentModel.Browsable(false)>  _
         Public ReadOnly Property Count() As Integer
@@ -1742,7 +1720,7 @@ Partial Public Class VBK_KREDIT_117I_DS
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
-        Public Property REGION() As String
+        Public Property _REGION() As String
             Get
                 Try 
                     Return CType(Me(Me.tableIN_PART_SELECT_BY_PS.REGIONColumn),String)
@@ -2322,21 +2300,6 @@ Partial Public Class VBK_KREDIT_117I_DS
             End Get
             Set
                 Me(Me.tableIN_PART_SELECT_BY_PS.NAME_TYPEColumn) = value
-            End Set
-        End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
-        Public Property _REGION() As String
-            Get
-                Try 
-                    Return CType(Me(Me.tableIN_PART_SELECT_BY_PS._REGIONColumn),String)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("Значение для столбца '_REGION' в таблице 'IN_PART_SELECT_BY_PS' равно DBNull.", e)
-                End Try
-            End Get
-            Set
-                Me(Me.tableIN_PART_SELECT_BY_PS._REGIONColumn) = value
             End Set
         End Property
     End Class

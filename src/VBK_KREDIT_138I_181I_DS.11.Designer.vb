@@ -22,10 +22,6 @@ Partial Public Class VBK_KREDIT_138I_181I_DS
     Partial Public Class PS_SELECT_PRINTDataTable
         Inherits Global.System.Data.TypedTableBase(Of PS_SELECT_PRINTRow)
         
-        Private column_SUB As Global.System.Data.DataColumn
-        
-        Private column_REGION As Global.System.Data.DataColumn
-        
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
         Public ReadOnly Property BANK_IDColumn() As Global.System.Data.DataColumn
@@ -3556,8 +3552,6 @@ Partial Public Class VBK_KREDIT_138I_181I_DS
         Private columnNAMES As Global.System.Data.DataColumn
         
         Private columnNAME_TYPE As Global.System.Data.DataColumn
-        
-        Private column_REGION As Global.System.Data.DataColumn
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _

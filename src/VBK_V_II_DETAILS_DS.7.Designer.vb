@@ -412,10 +412,6 @@ Partial Public Class VBK_V_II_DETAILS_DS
         
         Private columnF1_7_2_KOD_DAYS As Global.System.Data.DataColumn
         
-        Private column_SUB As Global.System.Data.DataColumn
-        
-        Private column_REGION As Global.System.Data.DataColumn
-        
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
         Public Sub New()

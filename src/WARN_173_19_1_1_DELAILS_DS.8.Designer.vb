@@ -406,10 +406,6 @@ Partial Public Class WARN_173_19_1_1_DELAILS_DS
         
         Private columnF1_7_2_KOD_DAYS As Global.System.Data.DataColumn
         
-        Private column_SUB As Global.System.Data.DataColumn
-        
-        Private column_REGION As Global.System.Data.DataColumn
-        
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
         Public Sub New()
