@@ -139,7 +139,7 @@ Partial Public Class FrmPS_SALDO
         DS_Residents.Clear()
         ' A nonzero result counts as failure. The list is cleared again to drop anything added
         ' before the failure, and search stays off.
-        If GALDELIX.Read_Residents(chkListResidents, DS_Residents, True, gr_id) <> 0 Then
+        If VK.Read_Residents(chkListResidents, DS_Residents, True, gr_id) <> 0 Then
             chkListResidents.Items.Clear()
             btnFindResident.Enabled = False
             Return
@@ -151,6 +151,6 @@ Partial Public Class FrmPS_SALDO
     End Sub
 
     Private Sub btnFindG_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindG.Click
-        REFRESH.FindInCmb(cmbGroups, False, False, "", Nothing)
+        ELSANOR.REFRESH.FindInCmb(cmbGroups, False, False, "", Nothing)
     End Sub
 End Class
