@@ -1,3 +1,5 @@
+Imports BCCAS
+Imports Message = BCCAS.Message
 Imports BCCAS.Data
 Imports BCCAS.Security
 Imports System.Windows.Forms

@@ -99,17 +99,17 @@ Public Module MDI
 
         Public ReadOnly Property GROUP_ID As Integer
             Get
-                Return ComboID(MainCombo(MDIForm.Groups))
+                Return ID(MainListValue(MDIForm.Groups, "GROUP_ID"))
             End Get
         End Property
         Public ReadOnly Property RESIDENT_ID As Integer
             Get
-                Return ComboID(MainCombo(MDIForm.Residents))
+                Return ID(MainListValue(MDIForm.Residents, "RESIDENT_ID"))
             End Get
         End Property
         Public ReadOnly Property RESIDENT_NAME As String
             Get
-                Return ComboText(MainCombo(MDIForm.Residents), "NAMER_FOR_LIST")
+                Return Text(MainListValue(MDIForm.Residents, "NAMER_FOR_LIST"))
             End Get
         End Property
 
@@ -169,37 +169,37 @@ Public Module MDI
 
         Public ReadOnly Property PS_ID As Integer
             Get
-                Return ComboID(MainCombo(MDIForm.UK))
+                Return ID(MainListValue(MDIForm.UK, "PS_ID"))
             End Get
         End Property
         Public ReadOnly Property PS_N_PS As String
             Get
-                Return ComboText(MainCombo(MDIForm.UK), "N_PS")
+                Return Text(MainListValue(MDIForm.UK, "N_PS"))
             End Get
         End Property
         Public ReadOnly Property PS_DOG_ID As Integer
             Get
-                Return ID(ComboValue(MainCombo(MDIForm.UK), "DOG_ID"))
+                Return ID(MainListValue(MDIForm.UK, "DOG_ID"))
             End Get
         End Property
         Public ReadOnly Property PS_DOG_NPP As Integer
             Get
-                Return ID(ComboValue(MainCombo(MDIForm.UK), "DOG_NPP"))
+                Return ID(MainListValue(MDIForm.UK, "DOG_NPP"))
             End Get
         End Property
         Public ReadOnly Property PS_PARTNER_ID As Integer
             Get
-                Return ID(ComboValue(MainCombo(MDIForm.UK), "PARTNER_ID"))
+                Return ID(MainListValue(MDIForm.UK, "PARTNER_ID"))
             End Get
         End Property
         Public ReadOnly Property PS_UPOLNOMB_ID As Integer
             Get
-                Return ID(ComboValue(MainCombo(MDIForm.UK), "UPOLNOMB_ID"))
+                Return ID(MainListValue(MDIForm.UK, "UPOLNOMB_ID"))
             End Get
         End Property
         Public ReadOnly Property PS_UPOLNOMR_1_ID As Integer
             Get
-                Return ID(ComboValue(MainCombo(MDIForm.UK), "UPOLNOMR_ID1"))
+                Return ID(MainListValue(MDIForm.UK, "UPOLNOMR_ID1"))
             End Get
         End Property
 
@@ -368,8 +368,16 @@ Public Module MDI
         Return view.Row(column)
     End Function
 
-    Private Function ComboText(cmb As ComboBox, column As String) As String
-        Dim value = ComboValue(cmb, column)
+    ''' <summary>
+    ''' A column of the current row of the groups, clients or UK list: from the list window when it is
+    ''' open, else from the main window's combo of that list.
+    ''' </summary>
+    Private Function MainListValue(form As MDIForm, column As String) As Object
+        Dim grid = ListGrid(form)
+        Return If(grid IsNot Nothing, RowValue(grid, column), ComboValue(MainCombo(form), column))
+    End Function
+
+    Private Function Text(value As Object) As String
         Return If(value Is Nothing OrElse IsDBNull(value), "", value.ToString)
     End Function
 

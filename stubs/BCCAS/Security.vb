@@ -413,12 +413,29 @@ Namespace BCCAS.Security
     Public Class UserDocuments
         Public ReadOnly Property VBK As User.Access
         Public ReadOnly Property GraficFiles As User.Access
+        ' One right per list of documents (ELSANOR's MDI.IsAccess).
+        Public ReadOnly Property UpolnomB As User.Access
+        Public ReadOnly Property Residents As User.Access
+        Public ReadOnly Property UpolnomR As User.Access
+        Public ReadOnly Property Scheta As User.Access
+        Public ReadOnly Property InPart As User.Access
+        Public ReadOnly Property InPartBanks As User.Access
+        Public ReadOnly Property ThirdParty As User.Access
+        Public ReadOnly Property Dogovor As User.Access
+        Public ReadOnly Property UK As User.Access
+        Public ReadOnly Property Oplata As User.Access
+        Public ReadOnly Property VO As User.Access
+        Public ReadOnly Property SVO As User.Access
+        Public ReadOnly Property PD As User.Access
+        Public ReadOnly Property SPD As User.Access
 
         Friend Sub New(isAudit As Boolean)
             Dim rights As User.Access = If(isAudit, User.Access.Read,
                 User.Access.Read Or User.Access.Insert Or User.Access.Edit Or User.Access.Delete Or User.Access.Authorise)
             VBK = rights
             GraficFiles = rights
+            UpolnomB = rights : Residents = rights : UpolnomR = rights : Scheta = rights : InPart = rights : InPartBanks = rights : ThirdParty = rights
+            Dogovor = rights : UK = rights : Oplata = rights : VO = rights : SVO = rights : PD = rights : SPD = rights
         End Sub
     End Class
 
