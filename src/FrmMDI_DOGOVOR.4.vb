@@ -108,6 +108,9 @@ Partial Public Class FrmMDI_DOGOVOR
     <Flags()> _
     Public Enum FilterDogovor
         All = 0
+        NoFilter = All
+        ' No menu item matched (not a filter value).
+        Empty = -1
 
         NoUK = 8
         UK = 16

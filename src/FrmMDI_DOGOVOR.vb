@@ -338,7 +338,7 @@ Partial Public Class FrmMDI_DOGOVOR
         Dim TypeDogovor As String = DirectCast(Table.CurrentRow.Cells("VID_KONTR").Value, String)
         Dim Num As String = DirectCast(Table.CurrentRow.Cells("N_KONTR").Value, String)
         Dim D_KONTR As Date = DirectCast(Table.CurrentRow.Cells("D_KONTR").Value, Date)
-        Dim res As BCCAS.OperationStatus = Authorise(ResidentID, DogovorID, TypeDogovor, Num, D_KONTR, IsAuthorise, , mes)
+        Dim res As BCCAS.OperationStatus = Authorise(ResidentID, DogovorID, TypeDogovor, Num, D_KONTR, IsAuthorise, Nothing, mes)
         If res = BCCAS.OperationStatus.Completed Then
             MDI.EditDocument(MDI.MDIForm.Dogovor)
         Else

@@ -346,7 +346,7 @@ Partial Public Class FrmMDI_PD
                 Filter = filterValue Or (Filter And Not filterGRoup)
             End If
         End If
-        RefreshPD()
+        RefreshPD(RowSelect.Current)
         MDI.SelectDocument(MDI.MDIForm.PD)
     End Sub
 

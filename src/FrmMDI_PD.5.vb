@@ -20,6 +20,7 @@ Partial Public Class FrmMDI_PD
         ''' Zero sets no bit, so test it with equality.
         ''' </summary>
         All = 0
+        No = All
         Contract = 2
         CurrentContract = 4
         CurrentContractNpp = 8

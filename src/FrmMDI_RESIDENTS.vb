@@ -1,10 +1,9 @@
-Imports BCCAS
-Imports Message = BCCAS.Message
 Imports BCCAS.Data
 Imports BCCAS.Security
 Imports System.Windows.Forms
 Imports System.ComponentModel
 Imports BCCAS
+Imports Message = BCCAS.Message
 
 Public Class FrmMDI_RESIDENTS
   Implements MDI.IMDI

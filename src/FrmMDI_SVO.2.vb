@@ -52,7 +52,7 @@ Partial Public Class FrmMDI_SVO
     ' -1 stands for an empty grid.
     Dim prevSPR_ID As Integer = If(FrmSVO.RowCount > 0, CInt(FrmSVO.CurrentRow.Cells("SPR_ID").Value), -1)
 
-    Dim cmd As SqlClient.SqlCommand = Sql.NewSqlCommand("dbo.SPR_VAL_OPR_SELECT_SVO", CommandType.StoredProcedure)
+    Dim cmd As SqlClient.SqlCommand = Current.Sql.NewSqlCommand("dbo.SPR_VAL_OPR_SELECT_SVO", CommandType.StoredProcedure)
     cmd.Parameters.AddWithValue("@BANK_ID", Bank.ID)
     cmd.Parameters.AddWithValue("@RESIDENT_ID", CurrentID.RESIDENT_ID)
     If Filter <> FilterSVO.None Then

@@ -11,6 +11,7 @@ Partial Public Class FrmMDI_SVO
     <Flags()> _
     Public Enum FilterSVO
         All = &H0
+        None = All
         ''Текущие сведения по УК
         CurrentUK = &H20
         ''с формой 181-И

@@ -18,6 +18,7 @@ Partial Public Class FrmMDI_UK
     ''' </summary>
     <Flags> Public Enum FilterUK
         All = 0
+        None = All
         TypeContract = 1
         TypeCredit = 2
         StatusOpen = 4
