@@ -909,7 +909,7 @@ Partial Public Class Frm788P_ZAPROS_JOURNAL_DETAILS
     ' Условные обозначения
     '****************************************************************
     Private Sub MnuShowLeg_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuShowLeg.Click
-        Dim fmLEG As New FrmLegenda788P_JOURNAL_DETAILS("")
+        Dim fmLEG As New FrmLegenda4512U_JOURNAL_DETAILS("")
         fmLEG.ShowDialog()
     End Sub
 

@@ -1134,7 +1134,7 @@ Partial Public Class Frm788P_ZAPROS_KVIT
     End Sub
 
     Private Sub MnuShowLeg_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuShowLeg.Click
-        Dim Legenda As New FrmLegenda788P_KVIT
+        Dim Legenda As New FrmLegenda4512U_KVIT
         Legenda.ShowDialog()
     End Sub
 
