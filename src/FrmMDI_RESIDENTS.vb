@@ -1,5 +1,3 @@
-Imports BCCAS
-Imports Message = BCCAS.Message
 Imports BCCAS.Data
 Imports BCCAS.Security
 Imports System.Windows.Forms
