@@ -1,17 +1,17 @@
 ''' <summary>
-''' «Расширенный фильтр» of the payments register (FrmMDI_OPLATA). OK keeps the conditions in the
-''' Shared p* fields RefreshOplata reads: the checked lists hold only the chosen codes, "" / -1 / 0
-''' mean "any".
+''' Advanced filter of the payments register (FrmMDI_OPLATA, filter «Расширенный фильтр»). The
+''' lists offer the values met in the current client's payments (Read_EXTENDED_FILTER). The
+''' accepted conditions are kept in the Shared p* fields, which RefreshOplata reads while the
+''' filter is FilterOplata.Advanced, and which the next opening shows again.
 ''' </summary>
 Public Class FrmMDI_OPLATA_FILTER
-    Inherits System.Windows.Forms.Form
 
     Public Shared pDirection As String = ""
     Public Shared pChkLstBoxKVALP As New CheckedListBox
     Public Shared pChkLstBoxKVALK As New CheckedListBox
     Public Shared pChkLstBoxKODOP As New CheckedListBox
-    Public Shared pChkLstBoxUK As New CheckedListBox
     Public Shared pChkLstBoxVidUslug As New CheckedListBox
+    Public Shared pChkLstBoxUK As New CheckedListBox
     Public Shared pDREF_C As String = ""
     Public Shared pDREF_PO As String = ""
     Public Shared pD_PLAT_C As String = ""
@@ -22,173 +22,130 @@ Public Class FrmMDI_OPLATA_FILTER
     Public Shared pSUMP_PO As String = ""
     Public Shared pSUMK_C As String = ""
     Public Shared pSUMK_PO As String = ""
-    ''' <summary>0 - any, 1 - with, 2 - without the sign of the non-resident's investment income.</summary>
+    ''' <summary>0 - any, 1 - flag set, 2 - flag not set.</summary>
     Public Shared pPRIZ_OUT As Integer = 0
     ''' <summary>-1 - any, 0 - transit, 1 - current account.</summary>
     Public Shared pTypeSchet As Integer = -1
     Public Shared pInPart As String = ""
 
+    ''' <summary>True when the filter was applied with «Применить».</summary>
     Public Accepted As Boolean = False
 
-    Private cmbNaprav As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList}
-    Private lstKVALP As New CheckedListBox With {.CheckOnClick = True}
-    Private lstKVALK As New CheckedListBox With {.CheckOnClick = True}
-    Private lstKODOP As New CheckedListBox With {.CheckOnClick = True}
-    Private lstUK As New CheckedListBox With {.CheckOnClick = True}
-    Private lstVidUslug As New CheckedListBox With {.CheckOnClick = True}
-    Private tb(9) As TextBox
-    Private cmbPRIZ_OUT As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList}
-    Private cmbTypeSchet As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList}
-    Private tbInPart As New TextBox
-    Friend WithEvents btnOK As New Button With {.Text = "Применить"}
-    Friend WithEvents btnClear As New Button With {.Text = "Очистить"}
-    Friend WithEvents btnCancel As New Button With {.Text = "Отмена", .DialogResult = DialogResult.Cancel}
-
-    ''' <summary>True when no condition is set: the register then shows all payments.</summary>
-    Public ReadOnly Property IsEmptyFilter As Boolean
+    ''' <summary>True when the accepted filter sets no condition at all.</summary>
+    Public ReadOnly Property IsEmptyFilter() As Boolean
         Get
-            Return pDirection = "" AndAlso pChkLstBoxKVALP.Items.Count = 0 AndAlso pChkLstBoxKVALK.Items.Count = 0 AndAlso
-                   pChkLstBoxKODOP.Items.Count = 0 AndAlso pChkLstBoxUK.Items.Count = 0 AndAlso pChkLstBoxVidUslug.Items.Count = 0 AndAlso
-                   (pDREF_C & pDREF_PO & pD_PLAT_C & pD_PLAT_PO & pD_LOAD_C & pD_LOAD_PO & pSUMP_C & pSUMP_PO & pSUMK_C & pSUMK_PO & pInPart) = "" AndAlso
-                   pPRIZ_OUT = 0 AndAlso pTypeSchet = -1
+            Return pDirection = "" AndAlso pChkLstBoxKVALP.CheckedItems.Count = 0 AndAlso pChkLstBoxKVALK.CheckedItems.Count = 0 _
+                AndAlso pChkLstBoxKODOP.CheckedItems.Count = 0 AndAlso pChkLstBoxVidUslug.CheckedItems.Count = 0 AndAlso pChkLstBoxUK.CheckedItems.Count = 0 _
+                AndAlso (pDREF_C & pDREF_PO & pD_PLAT_C & pD_PLAT_PO & pD_LOAD_C & pD_LOAD_PO & pSUMP_C & pSUMP_PO & pSUMK_C & pSUMK_PO & pInPart) = "" _
+                AndAlso pPRIZ_OUT <= 0 AndAlso pTypeSchet = -1
         End Get
     End Property
 
-    Public Sub New()
-        Dim captions() As String = {"Дата проверки с", "по", "Дата платежа с", "по", "Дата загрузки с", "по", "Сумма в валюте отправителя с", "по", "Сумма в валюте получателя с", "по"}
-        Me.Text = "Расширенный фильтр"
-        Me.FormBorderStyle = FormBorderStyle.FixedDialog
-        Me.MaximizeBox = False
-        Me.MinimizeBox = False
-        Me.StartPosition = FormStartPosition.CenterParent
-        Me.ClientSize = New Size(780, 520)
-        Me.CancelButton = btnCancel
+    Private Sub FrmMDI_OPLATA_FILTER_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        cmbDirection.Items.AddRange(New Object() {"< все >", "1 - ЗАЧИСЛЕНИЕ", "2 - СПИСАНИЕ"})
+        cmbPRIZ_OUT.Items.AddRange(New Object() {"< все >", "Признак установлен", "Признак не установлен"})
+        cmbTypeSchet.Items.AddRange(New Object() {"< все >", "0 - транзитный", "1 - текущий"})
 
-        AddLabeled("Направление", cmbNaprav, 8, 8, 200, 21)
-        AddLabeled("Валюта отправителя", lstKVALP, 8, 56, 250, 120)
-        AddLabeled("Валюта получателя", lstKVALK, 264, 56, 250, 120)
-        AddLabeled("Коды видов операций", lstKODOP, 520, 56, 250, 120)
-        AddLabeled("Учтённые контракты (УК)", lstUK, 8, 200, 250, 100)
-        AddLabeled("Виды услуг", lstVidUslug, 264, 200, 250, 100)
-        For i As Integer = 0 To 9
-            tb(i) = New TextBox
-            AddLabeled(captions(i), tb(i), 8 + 260 * (i Mod 2), 324 + 32 * (i \ 2), 160, 20)
-        Next
-        AddLabeled("Инвестиционная прибыль", cmbPRIZ_OUT, 520, 324, 200, 21)
-        AddLabeled("Тип счёта", cmbTypeSchet, 520, 364, 200, 21)
-        AddLabeled("Наименование контрагента", tbInPart, 520, 404, 250, 20)
-        btnClear.SetBounds(496, 488, 88, 23)
-        btnOK.SetBounds(588, 488, 88, 23)
-        btnCancel.SetBounds(680, 488, 88, 23)
-        Me.Controls.AddRange(New Control() {btnClear, btnOK, btnCancel})
-    End Sub
+        FillList(ChkLstBoxKVALP, "VALP", pChkLstBoxKVALP)
+        FillList(ChkLstBoxKVALK, "VALK", pChkLstBoxKVALK)
+        FillList(ChkLstBoxKODOP, "KODOP", pChkLstBoxKODOP)
+        FillList(ChkLstBoxVidUslug, "VID_USLUG", pChkLstBoxVidUslug)
+        FillList(ChkLstBoxUK, "N_PS", pChkLstBoxUK)
 
-    Private Sub AddLabeled(ByVal pCaption As String, ByVal pControl As Control, ByVal x As Integer, ByVal y As Integer, ByVal w As Integer, ByVal h As Integer)
-        Me.Controls.Add(New Label With {.Text = pCaption, .Location = New Point(x, y), .AutoSize = True})
-        pControl.SetBounds(x, y + 16, w, h)
-        Me.Controls.Add(pControl)
-    End Sub
-
-    Private Sub FrmMDI_OPLATA_FILTER_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
-        Dim cmb As New ComboBox
-        Dim ds As New DataSet
-
-        cmbNaprav.Items.Add("< все >")
-        VK.Read_DIRECTION(cmbNaprav, Format(Date.Today, "dd.MM.yyyy"), Name, False)
-        VK.VALWRead(cmb)
-        VK.FillChkLstNameValw(cmb, lstKVALP)
-        VK.FillChkLstNameValw(cmb, lstKVALK)
-        VK.Read_VIDOP_ForCheckedListBox(lstKODOP, Format(Date.Today, "dd.MM.yyyy"))
-        cmb.Items.Clear()
-        VK.Read_VID_USLUG_DS(cmb, ds, Format(Date.Today, "dd.MM.yyyy"))
-        For Each item As Object In cmb.Items
-            lstVidUslug.Items.Add(item)
-        Next
-        If FFrmMain.cmbUK.DataSource IsNot Nothing Then
-            For Each row As DataRow In CType(FFrmMain.cmbUK.DataSource, DataTable).Rows
-                lstUK.Items.Add(row("N_PS").ToString)
-            Next
-        End If
-        cmbPRIZ_OUT.Items.AddRange(New Object() {"< все >", "Есть", "Нет"})
-        cmbTypeSchet.Items.AddRange(New Object() {"< все >", "Транзитный", "Основной"})
-
-        ' Условия, заданные ранее
-        cmbNaprav.SelectedIndex = 0
-        For i As Integer = 1 To cmbNaprav.Items.Count - 1
-            If pDirection <> "" AndAlso cmbNaprav.Items(i).ToString.StartsWith(pDirection) Then cmbNaprav.SelectedIndex = i
-        Next
-        Restore(lstKVALP, pChkLstBoxKVALP, 3)
-        Restore(lstKVALK, pChkLstBoxKVALK, 3)
-        Restore(lstKODOP, pChkLstBoxKODOP, 0)
-        Restore(lstUK, pChkLstBoxUK, 0)
-        Restore(lstVidUslug, pChkLstBoxVidUslug, 0)
-        Dim values() As String = {pDREF_C, pDREF_PO, pD_PLAT_C, pD_PLAT_PO, pD_LOAD_C, pD_LOAD_PO, pSUMP_C, pSUMP_PO, pSUMK_C, pSUMK_PO}
-        For i As Integer = 0 To 9
-            tb(i).Text = values(i)
-        Next
+        cmbDirection.SelectedIndex = 0
+        If pDirection <> "" Then cmbDirection.SelectedIndex = cmbDirection.FindString(pDirection)
+        txtDREF_C.Text = pDREF_C
+        txtDREF_PO.Text = pDREF_PO
+        txtD_PLAT_C.Text = pD_PLAT_C
+        txtD_PLAT_PO.Text = pD_PLAT_PO
+        txtD_LOAD_C.Text = pD_LOAD_C
+        txtD_LOAD_PO.Text = pD_LOAD_PO
+        txtSUMP_C.Text = pSUMP_C
+        txtSUMP_PO.Text = pSUMP_PO
+        txtSUMK_C.Text = pSUMK_C
+        txtSUMK_PO.Text = pSUMK_PO
         cmbPRIZ_OUT.SelectedIndex = pPRIZ_OUT
         cmbTypeSchet.SelectedIndex = pTypeSchet + 1
-        tbInPart.Text = pInPart
+        txtInPart.Text = pInPart
     End Sub
 
-    ''' <summary>Checks the items whose code (the first pLen characters, or the text before " - ") was chosen before.</summary>
-    Private Shared Sub Restore(ByVal lst As CheckedListBox, ByVal chosen As CheckedListBox, ByVal pLen As Integer)
-        For i As Integer = 0 To lst.Items.Count - 1
-            If chosen.Items.Contains(Code(lst.Items(i).ToString, pLen)) Then lst.SetItemChecked(i, True)
+    ''' <summary>
+    ''' Loads the values of the column met in the client's payments and checks those checked in
+    ''' the kept filter.
+    ''' </summary>
+    Private Sub FillList(ByVal ChkLst As CheckedListBox, ByVal NameColumn As String, ByVal Kept As CheckedListBox)
+        ChkLst.Items.Clear()
+        Read_EXTENDED_FILTER(ChkLst, NameColumn)
+        For i As Integer = 0 To ChkLst.Items.Count - 1
+            If Kept.CheckedItems.Contains(ChkLst.Items(i)) Then ChkLst.SetItemChecked(i, True)
         Next
     End Sub
 
-    Private Shared Function Code(ByVal item As String, ByVal pLen As Integer) As String
-        If pLen > 0 Then Return item.Substring(0, Math.Min(pLen, item.Length))
-        Dim n As Integer = item.IndexOf(" - ")
-        Return If(n > 0, item.Substring(0, n), item).Trim
-    End Function
-
-    ''' <summary>Keeps only the chosen codes, all checked, in the Shared list RefreshOplata reads.</summary>
-    Private Shared Sub Keep(ByVal lst As CheckedListBox, ByVal chosen As CheckedListBox, ByVal pLen As Integer)
-        chosen.Items.Clear()
-        For Each item As Object In lst.CheckedItems
-            chosen.Items.Add(Code(item.ToString, pLen), True)
+    Private Shared Sub KeepList(ByVal ChkLst As CheckedListBox, ByVal Kept As CheckedListBox)
+        Kept.Items.Clear()
+        For i As Integer = 0 To ChkLst.Items.Count - 1
+            Kept.Items.Add(ChkLst.Items(i), ChkLst.GetItemChecked(i))
         Next
     End Sub
 
-    Private Sub btnOK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnOK.Click
-        For i As Integer = 0 To 9
-            If tb(i).Text.Trim.Length > 0 AndAlso Not If(i < 6, IsDate(tb(i).Text.Trim), IsNumeric(tb(i).Text.Trim)) Then
-                MsgError("Некорректное значение: " & tb(i).Text.Trim, Me.Text)
-                tb(i).Focus()
-                Exit Sub
+    Private Function Check() As Boolean
+        For Each tb As TextBox In New TextBox() {txtSUMP_C, txtSUMP_PO, txtSUMK_C, txtSUMK_PO}
+            If tb.Text.Trim.Length > 0 AndAlso Not IsNumeric(tb.Text.Trim) Then
+                Beep()
+                MsgBox("Неверная сумма.", MsgBoxStyle.Exclamation, Me.Text)
+                tb.Focus()
+                Return False
             End If
         Next
-        pDirection = If(cmbNaprav.SelectedIndex > 0, cmbNaprav.Text.Trim.Substring(0, 1), "")
-        Keep(lstKVALP, pChkLstBoxKVALP, 3)
-        Keep(lstKVALK, pChkLstBoxKVALK, 3)
-        Keep(lstKODOP, pChkLstBoxKODOP, 0)
-        Keep(lstUK, pChkLstBoxUK, 0)
-        Keep(lstVidUslug, pChkLstBoxVidUslug, 0)
-        pDREF_C = tb(0).Text.Trim : pDREF_PO = tb(1).Text.Trim
-        pD_PLAT_C = tb(2).Text.Trim : pD_PLAT_PO = tb(3).Text.Trim
-        pD_LOAD_C = tb(4).Text.Trim : pD_LOAD_PO = tb(5).Text.Trim
-        pSUMP_C = tb(6).Text.Trim : pSUMP_PO = tb(7).Text.Trim
-        pSUMK_C = tb(8).Text.Trim : pSUMK_PO = tb(9).Text.Trim
+        Return True
+    End Function
+
+    Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
+        If Not Check() Then Exit Sub
+        pDirection = If(cmbDirection.SelectedIndex > 0, Mid(cmbDirection.Text.Trim, 1, 1), "")
+        KeepList(ChkLstBoxKVALP, pChkLstBoxKVALP)
+        KeepList(ChkLstBoxKVALK, pChkLstBoxKVALK)
+        KeepList(ChkLstBoxKODOP, pChkLstBoxKODOP)
+        KeepList(ChkLstBoxVidUslug, pChkLstBoxVidUslug)
+        KeepList(ChkLstBoxUK, pChkLstBoxUK)
+        pDREF_C = txtDREF_C.Text.Trim
+        pDREF_PO = txtDREF_PO.Text.Trim
+        pD_PLAT_C = txtD_PLAT_C.Text.Trim
+        pD_PLAT_PO = txtD_PLAT_PO.Text.Trim
+        pD_LOAD_C = txtD_LOAD_C.Text.Trim
+        pD_LOAD_PO = txtD_LOAD_PO.Text.Trim
+        pSUMP_C = txtSUMP_C.Text.Trim
+        pSUMP_PO = txtSUMP_PO.Text.Trim
+        pSUMK_C = txtSUMK_C.Text.Trim
+        pSUMK_PO = txtSUMK_PO.Text.Trim
         pPRIZ_OUT = Math.Max(cmbPRIZ_OUT.SelectedIndex, 0)
-        pTypeSchet = cmbTypeSchet.SelectedIndex - 1
-        pInPart = tbInPart.Text.Trim
+        pTypeSchet = Math.Max(cmbTypeSchet.SelectedIndex, 0) - 1
+        pInPart = txtInPart.Text.Trim
         Accepted = True
-        Me.DialogResult = DialogResult.OK
+        Me.Close()
     End Sub
 
-    Private Sub btnClear_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnClear.Click
-        cmbNaprav.SelectedIndex = 0
-        For Each lst As CheckedListBox In {lstKVALP, lstKVALK, lstKODOP, lstUK, lstVidUslug}
-            VK.ChkLstBoxUnSelectAll(lst)
+    Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
+        For Each lst As CheckedListBox In New CheckedListBox() {ChkLstBoxKVALP, ChkLstBoxKVALK, ChkLstBoxKODOP, ChkLstBoxVidUslug, ChkLstBoxUK}
+            ChkLstBoxUnSelectAll(lst)
         Next
-        For i As Integer = 0 To 9
-            tb(i).Text = ""
+        For Each tb As TextBox In New TextBox() {txtDREF_C, txtDREF_PO, txtD_PLAT_C, txtD_PLAT_PO, txtD_LOAD_C, txtD_LOAD_PO, txtSUMP_C, txtSUMP_PO, txtSUMK_C, txtSUMK_PO, txtInPart}
+            tb.Text = ""
         Next
+        cmbDirection.SelectedIndex = 0
         cmbPRIZ_OUT.SelectedIndex = 0
         cmbTypeSchet.SelectedIndex = 0
-        tbInPart.Text = ""
     End Sub
 
+    Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
+        Me.Close()
+    End Sub
+
+    Private Sub txtDate_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDREF_C.TextChanged, txtDREF_PO.TextChanged, txtD_PLAT_C.TextChanged, txtD_PLAT_PO.TextChanged, txtD_LOAD_C.TextChanged, txtD_LOAD_PO.TextChanged
+        FiltrInputDate(CType(sender, TextBox))
+    End Sub
+
+    Private Sub txtDate_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDREF_C.LostFocus, txtDREF_PO.LostFocus, txtD_PLAT_C.LostFocus, txtD_PLAT_PO.LostFocus, txtD_LOAD_C.LostFocus, txtD_LOAD_PO.LostFocus
+        FormatInputDate(CType(sender, TextBox), True)
+    End Sub
 End Class

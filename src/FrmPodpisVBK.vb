@@ -1,47 +1,41 @@
 ''' <summary>
-''' Signatory printed on the VBK (ВБК): an authorised bank official (UPOLNOMB, ПС/ВБК rights) and
-''' the position. OK stores them in sFIOVBK / sDOLVBK and in the settings file under the keys
-''' ReadBCCASSET reads (FIOVBK, DOLVBK).
+''' Signatory printed in the bank's part of the VBK: position and name are kept in the settings
+''' file (DOLVBK, FIOVBK, read at start by Common), the date only for this session (sDATEVBK).
+''' Opened from the menu when signatures are switched on, and before each print when the choice
+''' is to be confirmed.
 ''' </summary>
 Public Class FrmPodpisVBK
-    Inherits System.Windows.Forms.Form
 
-    Private DS_FIO As New DataSet
-    Friend WithEvents cmbFIO As New ComboBox With {.Location = New Point(96, 12), .Size = New Size(300, 21)}
-    Friend WithEvents tbDOL As New TextBox With {.Location = New Point(96, 40), .Size = New Size(300, 20)}
-    Friend WithEvents btnOK As New Button With {.Text = "Сохранить", .Location = New Point(216, 72), .Size = New Size(88, 23), .DialogResult = DialogResult.OK}
-    Friend WithEvents btnCancel As New Button With {.Text = "Отмена", .Location = New Point(308, 72), .Size = New Size(88, 23), .DialogResult = DialogResult.Cancel}
-
-    Public Sub New()
-        Me.Text = "Подпись ВБК"
-        Me.FormBorderStyle = FormBorderStyle.FixedDialog
-        Me.MaximizeBox = False
-        Me.MinimizeBox = False
-        Me.StartPosition = FormStartPosition.CenterParent
-        Me.ClientSize = New Size(408, 104)
-        Me.AcceptButton = btnOK
-        Me.CancelButton = btnCancel
-        Me.Controls.AddRange(New Control() {New Label With {.Text = "ФИО", .Location = New Point(8, 15), .AutoSize = True}, cmbFIO,
-                                            New Label With {.Text = "Должность", .Location = New Point(8, 43), .AutoSize = True}, tbDOL, btnOK, btnCancel})
-    End Sub
-
-    Private Sub FrmPodpisVBK_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
-        ReadUpolnomB(cmbFIO, DS_FIO, "FIO", "PR_PS")
-        cmbFIO.Text = sFIOVBK
+    Private Sub FrmPodpisVBK_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         tbDOL.Text = sDOLVBK
+        tbFIO.Text = sFIOVBK
+        ' An empty date prints the base date (see the VBK reports).
+        tbDATE.Text = sDATEVBK
     End Sub
 
-    Private Sub cmbFIO_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbFIO.SelectedIndexChanged
-        If cmbFIO.SelectedIndex >= 0 AndAlso Not IsDBNull(DS_FIO.Tables(0).Rows(cmbFIO.SelectedIndex).Item("DOL")) Then
-            tbDOL.Text = DS_FIO.Tables(0).Rows(cmbFIO.SelectedIndex).Item("DOL").ToString.Trim
-        End If
-    End Sub
-
-    Private Sub btnOK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnOK.Click
-        sFIOVBK = cmbFIO.Text.Trim
+    Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         sDOLVBK = tbDOL.Text.Trim
-        INIFILES.SetPrivateIni(gAppName, "FIOVBK", sFIOVBK, gBCCASSETFileName)
-        INIFILES.SetPrivateIni(gAppName, "DOLVBK", sDOLVBK, gBCCASSETFileName)
+        sFIOVBK = tbFIO.Text.Trim
+        sDATEVBK = tbDATE.Text.Trim
+        On Error GoTo FileErr
+        SetPrivateIni(gAppName, "DOLVBK", sDOLVBK, gBCCASSETFileName)
+        SetPrivateIni(gAppName, "FIOVBK", sFIOVBK, gBCCASSETFileName)
+        On Error GoTo 0
+        Me.Close()
+        Exit Sub
+FileErr:
+        MsgError("Ошибка записи в файл настроек " & gBCCASSETFileName & "." & Chr(13) & Chr(10) & Err.Description, Me.Text)
     End Sub
 
+    Private Sub tbDATE_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbDATE.TextChanged
+        FiltrInputDate(tbDATE)
+    End Sub
+
+    Private Sub tbDATE_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbDATE.LostFocus
+        FormatInputDate(tbDATE, True)
+    End Sub
+
+    Private Sub BtnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnExit.Click
+        Me.Close()
+    End Sub
 End Class

@@ -107,12 +107,24 @@ Namespace BCCAS.Security
         Friend Sub New()
         End Sub
 
-        Public Shared ReadOnly Property Parameters As New ConnectionParameters()
-        Private Shared _connection As SqlConnection
+        ''' <summary>The connection settings, read afresh on each use.</summary>
+        Public Shared ReadOnly Property Parameters As ConnectionParameters
+            Get
+                Return New ConnectionParameters()
+            End Get
+        End Property
 
+        Private Shared _connection As SqlConnection
+        Private Shared _connectionString As String
+
+        ''' <summary>The session's one connection; made anew only when the settings have changed while it was closed.</summary>
         Public Shared ReadOnly Property Connection As SqlConnection
             Get
-                If _connection Is Nothing Then _connection = New SqlConnection(Parameters.ConnectionString)
+                Dim connectionString As String = Parameters.ConnectionString
+                If _connection Is Nothing OrElse (connectionString <> _connectionString AndAlso _connection.State = ConnectionState.Closed) Then
+                    _connection = New SqlConnection(connectionString)
+                    _connectionString = connectionString
+                End If
                 Return _connection
             End Get
         End Property
@@ -246,12 +258,12 @@ Namespace BCCAS.Security
 
     ''' <summary>Where the session's database is and how long its commands may take.</summary>
     Public Class ConnectionParameters
-        Public ReadOnly Property Server As String = Settings.Value("Server", "127.0.0.1,1433")
-        Public ReadOnly Property DataBase As String = Settings.Value("Database", "BCC_2240")
-        Public ReadOnly Property Login As String = Settings.Value("Login", "")
-        Public ReadOnly Property Password As String = Settings.Value("Password", "")
-        Public ReadOnly Property ConnectTimeout As Integer = Settings.IntValue("ConnectTimeout", 15)
-        Public ReadOnly Property ExecuteTimeout As Integer = Settings.IntValue("ExecuteTimeout", 30)
+        Public ReadOnly Property Server As String = SignInSettings.Value("Server", "127.0.0.1,1433")
+        Public ReadOnly Property DataBase As String = SignInSettings.Value("Database", "BCC_2240")
+        Public ReadOnly Property Login As String = SignInSettings.Value("Login", "")
+        Public ReadOnly Property Password As String = SignInSettings.Value("Password", "")
+        Public ReadOnly Property ConnectTimeout As Integer = SignInSettings.IntValue("ConnectTimeout", 15)
+        Public ReadOnly Property ExecuteTimeout As Integer = SignInSettings.IntValue("ExecuteTimeout", 30)
 
         Friend ReadOnly Property ConnectionString As String
             Get
@@ -355,7 +367,7 @@ Namespace BCCAS.Security
 
         Public Shared ReadOnly Property NSet As Integer
             Get
-                Return Settings.IntValue("NSet", 1)
+                Return SignInSettings.IntValue("NSet", 1)
             End Get
         End Property
 
@@ -413,12 +425,29 @@ Namespace BCCAS.Security
     Public Class UserDocuments
         Public ReadOnly Property VBK As User.Access
         Public ReadOnly Property GraficFiles As User.Access
+        ' One right per list of documents (ELSANOR's MDI.IsAccess).
+        Public ReadOnly Property UpolnomB As User.Access
+        Public ReadOnly Property Residents As User.Access
+        Public ReadOnly Property UpolnomR As User.Access
+        Public ReadOnly Property Scheta As User.Access
+        Public ReadOnly Property InPart As User.Access
+        Public ReadOnly Property InPartBanks As User.Access
+        Public ReadOnly Property ThirdParty As User.Access
+        Public ReadOnly Property Dogovor As User.Access
+        Public ReadOnly Property UK As User.Access
+        Public ReadOnly Property Oplata As User.Access
+        Public ReadOnly Property VO As User.Access
+        Public ReadOnly Property SVO As User.Access
+        Public ReadOnly Property PD As User.Access
+        Public ReadOnly Property SPD As User.Access
 
         Friend Sub New(isAudit As Boolean)
             Dim rights As User.Access = If(isAudit, User.Access.Read,
                 User.Access.Read Or User.Access.Insert Or User.Access.Edit Or User.Access.Delete Or User.Access.Authorise)
             VBK = rights
             GraficFiles = rights
+            UpolnomB = rights : Residents = rights : UpolnomR = rights : Scheta = rights : InPart = rights : InPartBanks = rights : ThirdParty = rights
+            Dogovor = rights : UK = rights : Oplata = rights : VO = rights : SVO = rights : PD = rights : SPD = rights
         End Sub
     End Class
 
