@@ -195,16 +195,16 @@ Partial Class FrmOTСHET_OPLATA_2
             If RadioBtnView.Checked Then
                 'View
                 F = New FrmReportViewer
-                F.Text = "Список платежей (дополнительная форма)"
+                F.Text = Me.Text
                 F.Show()
 
                 ' Print_OPLATA_OTCHET_2 is called on the class, not on F. The argument 0 is used
                 ' for the window and 1 for the printer.
-                FrmReportViewer.Print_OPLATA_OTCHET_2(0)
+                If TypeOf Me Is FrmOTCHET_OPLATA Then FrmReportViewer.Print_OPLATA_OTCHET(0) Else FrmReportViewer.Print_OPLATA_OTCHET_2(0)
 
             Else
                 'Print
-                FrmReportViewer.Print_OPLATA_OTCHET_2(1)
+                If TypeOf Me Is FrmOTCHET_OPLATA Then FrmReportViewer.Print_OPLATA_OTCHET(1) Else FrmReportViewer.Print_OPLATA_OTCHET_2(1)
             End If
 
         Else
@@ -250,6 +250,7 @@ Partial Class FrmOTСHET_OPLATA_2
         RESIDENT_IDForRep = ""
         DOGOVOR_IDForRep = ""
         N_PSForRep = ""
+        FrmOTCHET_OPLATA.PS_IDForRep = ""
         DIRECTIONForRep = ""
         VALPForRep = ""
         KODOP_SForRep = ""
@@ -324,6 +325,7 @@ Partial Class FrmOTСHET_OPLATA_2
                 ' literal stays closed.
                 S8 = S8 + " And OPLATA.PS_ID IN ( SELECT PS.PS_ID FROM PS (NOLOCK) WHERE PS.BANK_ID = OPLATA.BANK_ID AND PS.RESIDENT_ID = OPLATA.RESIDENT_ID AND PS.N_PS = '" + cmbPS.Text.Trim().Replace("'", "''") + "' " + " AND PS.DEL_FLAG IS NULL)"
                 N_PSForRep = cmbPS.Text.Trim()
+                FrmOTCHET_OPLATA.PS_IDForRep = Trim(DS_PS.Tables(0).Rows(cmbPS.SelectedIndex - 1)("PS_ID"))
             End If
         End If
 
