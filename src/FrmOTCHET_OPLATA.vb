@@ -6,7 +6,7 @@
 Public Class FrmOTCHET_OPLATA
     Inherits FrmOTСHET_OPLATA_2
 
-    ''' <summary>Passport filter of the main report; the form has no passport choice, so it stays "" (all).</summary>
+    ''' <summary>Passport filter of the main report, set by FillSelectionFormula from the chosen УК ("" - all).</summary>
     Public Shared PS_IDForRep As String = ""
 
     Public Sub New()

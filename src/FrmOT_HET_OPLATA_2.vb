@@ -250,6 +250,7 @@ Partial Class FrmOTСHET_OPLATA_2
         RESIDENT_IDForRep = ""
         DOGOVOR_IDForRep = ""
         N_PSForRep = ""
+        FrmOTCHET_OPLATA.PS_IDForRep = ""
         DIRECTIONForRep = ""
         VALPForRep = ""
         KODOP_SForRep = ""
@@ -324,6 +325,7 @@ Partial Class FrmOTСHET_OPLATA_2
                 ' literal stays closed.
                 S8 = S8 + " And OPLATA.PS_ID IN ( SELECT PS.PS_ID FROM PS (NOLOCK) WHERE PS.BANK_ID = OPLATA.BANK_ID AND PS.RESIDENT_ID = OPLATA.RESIDENT_ID AND PS.N_PS = '" + cmbPS.Text.Trim().Replace("'", "''") + "' " + " AND PS.DEL_FLAG IS NULL)"
                 N_PSForRep = cmbPS.Text.Trim()
+                FrmOTCHET_OPLATA.PS_IDForRep = Trim(DS_PS.Tables(0).Rows(cmbPS.SelectedIndex - 1)("PS_ID"))
             End If
         End If
 
