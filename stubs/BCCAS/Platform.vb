@@ -40,12 +40,9 @@ Namespace BCCAS
         FAILED = 100
     End Enum
 
-    ''' <summary>What the user does to a record.</summary>
+    ''' <summary>What the user does to a record; the program passes its own Action values here, so Insert is 0 as there.</summary>
     Public Enum Action
-        None = 0
-        Insert = 1
-        Update = 2
-        Delete = 3
+        Insert = 0
     End Enum
 
     Public Enum ApplicationType
