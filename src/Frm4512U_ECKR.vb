@@ -120,10 +120,10 @@ Public Class Frm4512U_ECKR
             Else
                 sDateFormat += "0" + Month(gBaseDate).ToString
             End If
-            If Day(gBaseDate) >= 10 Then
-                sDateFormat += Day(gBaseDate).ToString
+            If DateAndTime.Day(gBaseDate) >= 10 Then
+                sDateFormat += DateAndTime.Day(gBaseDate).ToString
             Else
-                sDateFormat = sDateFormat + "0" + Day(gBaseDate).ToString
+                sDateFormat = sDateFormat + "0" + DateAndTime.Day(gBaseDate).ToString
             End If
 
             sDateFormat = sDateFormat + Format(DateTime.Now, "HHmm")
@@ -1254,11 +1254,11 @@ Public Class Frm4512U_ECKR
     End Sub
 
     Private Sub btnFindResident_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindResident.Click
-        REFRESH.FindInCmb(cmbResidents, True, True, "RESIDENT", Nothing)
+        ELSANOR.REFRESH.FindInCmb(cmbResidents, True, True, "RESIDENT", Nothing)
     End Sub
 
     Private Sub btnFindPS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindPS.Click
-        REFRESH.FindInCmb(cmbPS, False, False, "", Nothing)
+        ELSANOR.REFRESH.FindInCmb(cmbPS, False, False, "", Nothing)
     End Sub
 
     ''' <summary>

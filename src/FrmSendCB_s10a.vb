@@ -74,6 +74,12 @@ Public Class FrmSendCB_s10a
     ''' VBK_Type 0 means contracts and any other value means loan agreements. It selects the titles,
     ''' file prefix and generators, and it is passed to every stored procedure.
     ''' </summary>
+    ''' <summary>VBK_Type of the form: contracts (0) or credit agreements (1).</summary>
+    Public Enum VB_locate As Integer
+        Contract = 0
+        Credit = 1
+    End Enum
+
     Sub New(ByVal VBK_Type As Integer)
 
         ' Этот вызов является обязательным для конструктора.
@@ -226,12 +232,12 @@ Public Class FrmSendCB_s10a
             ' Excel version 12 and above gets xlsx. If the version cannot be read, xls with its
             ' 65536-row limit is assumed.
             If StrToDouble(x.Version.Trim) >= 12 Then
-                ExcelExt = "xlsx"
+                VK.ExcelExt = "xlsx"
             End If
         Catch excExcel As Exception
-            ExcelExt = "xls"
+            VK.ExcelExt = "xls"
         End Try
-        If ExcelExt = "xls" AndAlso MaxCellRows > 65536 Then
+        If VK.ExcelExt = "xls" AndAlso MaxCellRows > 65536 Then
             Message.Information("Количество строк, возвращенных запросом, превышает 65 536." & vbCrLf &
                                 "MS Excel имеет ограничение - не более 65 536 строк.",
                                 "Укажите дополнительные условия для уменьшения количества строк, возвращаемых запросом.",

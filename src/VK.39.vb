@@ -219,16 +219,16 @@ Partial Module VK
         ' Only a group other than the current one is read from the database. The current group
         ' reuses the main form's list.
         If _group_id <> CurrentID.GROUP_ID Then
-            Dim cmd = Sql.NewSqlCommand("dbo.RESIDENTS_SELECT", CommandType.StoredProcedure)
+            Dim cmd = BCCAS.Current.Sql.NewSqlCommand("dbo.RESIDENTS_SELECT", CommandType.StoredProcedure)
             With cmd.Parameters
-                .AddWithValue("@BANK_ID", Bank.ID)
+                .AddWithValue("@BANK_ID", BCCAS.Current.Bank.ID)
                 ' A group id of zero or less is sent as NULL.
                 .AddWithValue("@GROUP_ID", If(_group_id > 0, _group_id, Convert.DBNull.Value))
-                .AddWithValue("@NSET", User.NSet)
+                .AddWithValue("@NSET", BCCAS.Current.User.NSet)
             End With
-            With Sql.ExecuteQuery(cmd)
+            With BCCAS.Security.Sql.ExecuteQuery(cmd)
                 If .Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
-                    Message.Error("Ошибка чтения информации Клиентов Банка.", .Error, "")
+                    BCCAS.Message.Error("Ошибка чтения информации Клиентов Банка.", .Error, "")
                     Return False
                 Else
                     dt = .DT
@@ -320,7 +320,7 @@ Partial Module VK
     ''' arjProtocolText is filled even when the check fails, so the caller can show it.
     ''' </summary>
     Public Function GetArchiveFileNames(arjArchiveFullName As String, ByRef listFileNames As List(Of String), ByRef arjProtocolText As String) As Boolean
-        Dim filePath As String = StartupPath + "\ARJ32.EXE"
+        Dim filePath As String = BCCAS.Configuration.StartupPath + "\ARJ32.EXE"
 
         arjProtocolText = ""
         listFileNames = New List(Of String)
@@ -331,7 +331,7 @@ Partial Module VK
 
                 With p.StartInfo
                     .FileName = filePath
-                    .WorkingDirectory = StartupPath
+                    .WorkingDirectory = BCCAS.Configuration.StartupPath
                     ' ARJ writes its console output in code page 866, so Cyrillic text in the
                     ' listing decodes correctly.
                     .StandardOutputEncoding = Encoding.GetEncoding(866)
@@ -404,7 +404,7 @@ Partial Module VK
     End Function
 
     Public Function ArchiveFileConversion(arjArchiveFullNameTo As String, arjArchiveFullNameFrom As String) As Boolean
-        Dim filePath As String = StartupPath + "\ARJ32.EXE"
+        Dim filePath As String = BCCAS.Configuration.StartupPath + "\ARJ32.EXE"
 
         Try
             ' File.Delete does not throw when the file is absent, so this fails only if the target
@@ -420,7 +420,7 @@ Partial Module VK
 
                 With p.StartInfo
                     .FileName = filePath
-                    .WorkingDirectory = StartupPath
+                    .WorkingDirectory = BCCAS.Configuration.StartupPath
                     .StandardOutputEncoding = Encoding.GetEncoding(866)
                     ' The target archive comes before the source in the argument list.
                     .Arguments = String.Format("J ""{0}"" ""{1}""", arjArchiveFullNameTo, arjArchiveFullNameFrom)
@@ -552,11 +552,11 @@ Partial Module VK
     ''' </summary>
     Public Function F664GetCurPeriod() As String()
         Dim resPeriod() As String = New String() {"", ""}
-        Dim cmd = Sql.NewSqlCommand("dbo.F664_GET_PERIODS", CommandType.StoredProcedure)
-        cmd.Parameters.AddWithValue("@BANK_ID", Bank.ID)
-        With Sql.ExecuteQuery(cmd)
+        Dim cmd = BCCAS.Current.Sql.NewSqlCommand("dbo.F664_GET_PERIODS", CommandType.StoredProcedure)
+        cmd.Parameters.AddWithValue("@BANK_ID", BCCAS.Current.Bank.ID)
+        With BCCAS.Security.Sql.ExecuteQuery(cmd)
             If .Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
-                Message.Error("Произошла ошибка при считывании информации из базы данных.", .Error, "Определение текущего отчётного периода.")
+                BCCAS.Message.Error("Произошла ошибка при считывании информации из базы данных.", .Error, "Определение текущего отчётного периода.")
             Else
                 If .DT.Rows.Count > 0 Then
                     ' The first row wins where D_BEG <= gBaseDate <= D_REPORT. The upper bound is
