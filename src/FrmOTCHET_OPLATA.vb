@@ -3,7 +3,7 @@
 ''' filters) printing the main report FrmReportViewer.Print_OPLATA_OTCHET instead of the
 ''' additional one.
 ''' </summary>
-Public Class FrmOTCHET_OPLATA
+Class FrmOTCHET_OPLATA
     Inherits FrmOTСHET_OPLATA_2
 
     ''' <summary>Passport filter of the main report, set by FillSelectionFormula from the chosen УК ("" - all).</summary>
