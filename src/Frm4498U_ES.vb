@@ -856,9 +856,9 @@ Public Class Frm4498U_ES
         Try
             ' The server's whitespace is kept. The declaration is replaced so that Save writes the
             ' file as UTF-8 whatever declaration the server returned.
-            Dim xdoc As XDocument = XDocument.Parse(OS_XML, LoadOptions.PreserveWhitespace)
+            Dim xdoc As XDocument = XDocument.Parse(OS_XML, System.Xml.Linq.LoadOptions.PreserveWhitespace)
             xdoc.Declaration = New XDeclaration("1.0", "utf-8", Nothing)
-            xdoc.Save(OSFilePath, SaveOptions.None)
+            xdoc.Save(OSFilePath, System.Xml.Linq.SaveOptions.None)
         Catch ex As Exception
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
             BCCAS.Message.Error("Ошибка при создании файла ЭС на файловой системе.", ex, Me.Text)

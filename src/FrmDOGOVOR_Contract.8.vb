@@ -652,7 +652,7 @@ Partial Public Class FrmDOGOVOR_Contract
     ''' </summary>
     Private Sub DOGOVOR_IN_PART_SAVE()
 
-        For Each DOG_IN_PART_ID In listDOG_IN_PART_ID_DELETE
+        For Each DOG_IN_PART_ID As Integer In listDOG_IN_PART_ID_DELETE
             DOGOVOR_IN_PART_DELETE(DOG_IN_PART_ID)
         Next
 

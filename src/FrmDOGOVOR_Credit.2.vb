@@ -96,7 +96,7 @@ Partial Public Class FrmDOGOVOR_Credit
                 cmbVID_USLUG.Items.Clear()
                 ' Unlike the reads above, a non-zero result here does not stop the rest of the
                 ' setup.
-                If VK.Read_VID_USLUG_DS(cmbVID_USLUG, DS_VID_USLUG) = 0 Then
+                If VK.Read_VID_USLUG_DS(cmbVID_USLUG, DS_VID_USLUG, "") = 0 Then
                     cmbVID_USLUG.SelectedIndex = -1
                 End If
 

@@ -137,7 +137,7 @@ Partial Public Class FrmPS_Credit_138I
             BCCAS.Message.Error("Не указан код срока привлечения (предоставления) денежных средств.", "Измените сведения кредитного договора.", Me.Text)
             btnEditDogovor.Focus()
             Exit Function
-        ElseIf tbF2_R3_G10.Text.Trim(0) = "5" Then
+        ElseIf tbF2_R3_G10.Text.Trim.Substring(0, 1) = "5" Then
             TabPS_Credit.SelectedTab = TabContractRekvizit
             BCCAS.Message.Error("Код срока привлечения (предоставления) денежных средств ""5"" отсутствует в списке действующих кодов Инструкции Банка России №138-И.", "Измените сведения кредитного договора.", Me.Text)
             btnEditDogovor.Focus()

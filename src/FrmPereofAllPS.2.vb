@@ -219,7 +219,7 @@ Partial Public Class FrmPereofAllPS
             If Not String.IsNullOrEmpty(ex.Message) Then BCCAS.Message.Warning(ex.Message, Me.Text)
             ' The tab that failed is opened so the focused control is visible.
             tabPS_Pereof.SelectedTab = tpg
-            SelectControl(ctrl)
+            SelectTextInControl(ctrl)
             Return False
         End Try
     End Function

@@ -137,7 +137,7 @@ Public Class FrmSPR_CONFIRM_DOUBLE
         Check = True
         ' Only the client list is required. It is empty only when loading clients failed, so that
         ' failure also blocks printing.
-        If Len(Trim(cmbResidents.Text)) = 0 Then
+        If Len(cmbResidents.Text.Trim) = 0 Then
             Beep()
             MsgBox("Отсутствует Клиент банка.", MsgBoxStyle.Exclamation, Me.Text)
             cmbResidents.Focus()

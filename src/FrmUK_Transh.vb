@@ -205,7 +205,7 @@ Public Class FrmUK_Transh
             If _gridTransh.RowCount > 0 Then
                 ' The new id is one above the highest id in the grid. For example, ids 1, 2 and 5
                 ' give 6, and an empty grid gives 1.
-                nID = (Aggregate r As DataGridViewRow In _gridTransh.Rows Into Max(r.Cells("TRANSH_ID").Value)) + 1
+                nID = (Aggregate r As DataGridViewRow In _gridTransh.Rows Into Max(CInt(r.Cells("TRANSH_ID").Value))) + 1
             End If
 
             row.Add("TRANSH_ID", nID)

@@ -339,6 +339,7 @@ Partial Public Class FrmUVED_ENDPS
         Dim RC_WriteToLog As Integer = 0
         Dim RESIDENT_ID As String = ""
         Dim PS_ID As String = ""
+        Dim dbQuery As String
 
         WriteToLog = 0
         RESIDENT_ID = GridDoc.Rows(intRowIndex).Cells("RESIDENT_ID").FormattedValue.ToString.Trim

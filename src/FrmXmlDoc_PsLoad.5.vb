@@ -94,7 +94,7 @@ Partial Public Class FrmXmlDoc_PsLoad
             txtStatus.Text = "Идет загрузка " & CStr(ALL_COUNT) & " из " & CStr(chosen.Count) & " файлов ..."
             ' If the form is closing, the method leaves at once. No protocol is written, the
             ' summary is not shown, and the records already imported stay imported.
-            If IsClosing() Then Return False
+            If IsClosing Then Return False
             Application.DoEvents()
 
             ' Параметры ВБК

@@ -28,7 +28,7 @@ Namespace BCCAS
             Return MessageBox.Show(text, caption, buttons, icon, defaultButton)
         End Function
 
-        Public Shared Function [Error](text As String, caption As Object) As DialogResult
+        Public Shared Function [Error](text As String, Optional caption As Object = "") As DialogResult
             If TypeOf caption Is Exception Then Return Show(Join(text, caption), "", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return Show(text, caption, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Function

@@ -43,6 +43,7 @@ Namespace BCCAS
     ''' <summary>What the user does to a record; the program passes its own Action values here, so Insert is 0 as there.</summary>
     Public Enum Action
         Insert = 0
+        Add = 0
     End Enum
 
     Public Enum ApplicationType

@@ -365,9 +365,9 @@ Namespace BCCAS.Security
             End Get
         End Property
 
-        Public Shared ReadOnly Property NSet As Integer
+        Public Shared ReadOnly Property NSet As String
             Get
-                Return SignInSettings.IntValue("NSet", 1)
+                Return SignInSettings.Value("NSet", "000")
             End Get
         End Property
 
