@@ -281,6 +281,18 @@ Partial Public Class FrmOplataD
 
 #Region " Обработчики "
 
+    Private Sub BtnAutor_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnAutor.Click
+        ' The caption is the state: True authorises and False cancels. It flips only when
+        ' Authorise reports success.
+        If FrmMDI_OPLATA.Authorise(_resident_id, _opl_id, CInt(Val(tbNPP.Text.Trim)), BCCAS.Convert.Date.FromString(tbD_REFER.Text, "dd.MM.yyyy"), BtnAutor.Text = "Авторизовать") Then
+            If BtnAutor.Text = "Авторизовать" Then
+                BtnAutor.Text = "Отменить авторизацию"
+            Else
+                BtnAutor.Text = "Авторизовать"
+            End If
+        End If
+    End Sub
+
     Private Sub btnAddInPartner_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAddInPartner.Click
         Using F As New FrmIn_PartnerD(Action.Insert, _resident_id, -1)
             F.ShowDialog()
