@@ -42,7 +42,7 @@ Partial Public Class FrmOplata_VBKD
         End If
 
         ' 2012.12.03 здесь уточняем вид операции, согласно Основному приложению 1 к Указанию Центробанка № 2008-У
-        Call CheckKODOP()
+        Call cmbKODOP_Validated(cmbKODOP, EventArgs.Empty)
 
         If pTYPE <> "NULL" Or pTYPE_99010 <> "NULL" Then
             pKODOP_XML = "'" & cmbKODOP.Text.Trim().Replace("'", "''") & "_" & IIf(pTYPE = "NULL", pTYPE_99010.Substring(1, 1), pTYPE.Substring(1, 1)) & "'"

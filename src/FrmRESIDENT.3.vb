@@ -164,7 +164,7 @@ Partial Public Class FrmRESIDENT
                 ' BeginInvoke runs the clicks after Load has returned, once the form is fully set
                 ' up. It runs only in edit mode when type or residency is empty.
                 Me.BeginInvoke(Sub()
-                                   Me.ButtonEdit.PerformClick()
+                                   Me.buttonSave.PerformClick()
                                    Me.buttonToOpenUK.PerformClick()
                                End Sub)
             End If
