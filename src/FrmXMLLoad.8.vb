@@ -200,6 +200,8 @@ Partial Public Class FrmXMLLoad
                 sType = "Клиентов Банка"
             Case "PS"
                 sType = "Паспортов сделок"
+            Case "SPR_CONFIRM"
+                sType = "Справок о подтверждающих документах"
 
             Case Else
                 MsgBox("Нет обработки для таблицы " & sNameTable & " в функции WriteTotalForDoc", MsgBoxStyle.Information, "Сообщение для программистов")
@@ -240,6 +242,8 @@ Partial Public Class FrmXMLLoad
                 sType = "Клиентов Банка"
             Case "PS"
                 sType = "Паспортов сделок"
+            Case "SPR_CONFIRM"
+                sType = "Справок о подтверждающих документах"
             Case Else
                 MsgBox("Нет обработки для таблицы " & sNameTable & " в функции WriteTotalForDoc", MsgBoxStyle.Information, "Сообщение для программистов")
                 Exit Sub
