@@ -206,7 +206,7 @@ Partial Public Class FrmLoadWord
     End Sub
 
     Private Sub btnShowPS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnShowPS.Click
-        FillGrid_PS()
+        FillGrid_SPR("Паспорта сделок", "PS")
     End Sub
 
     Private Sub BtnFolderProtokol_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnFolderProtokol.Click
