@@ -87,6 +87,8 @@ Public Class SqlStore
             Dim sv = Split(name)
             Dim tableName = If(info.Table <> "", info.Table, sv.Item1)
             Dim verb = sv.Item2
+            ' A name without a verb whose line names a table (the schema queries) reads that table.
+            If verb = "" AndAlso info.Table <> "" Then verb = "SELECT"
             Dim passed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
             For Each a In args
                 If Not a.Name.StartsWith("#") Then passed(a.Name) = a.Value
