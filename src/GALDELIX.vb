@@ -12,7 +12,7 @@ Imports ClosedXML.Excel
 
 Partial Module GALDELIX
 
-    Private aNameColumnsExcel() As String
+    Private aNameColumnsExcel(0) As String
     Public ExcelExt As String
 
     Public Sub ExportToExcel(ByVal DS As DataSet, ByVal ChkIncludeHader As Boolean, ByVal PathToFile As String, ByVal OpenExcel As Boolean)
