@@ -167,7 +167,7 @@ Partial Public Class FrmOplataD
     ''' <summary>
     ''' Reads the contract number and the old PS number of the chosen PS into the given fields.
     ''' </summary>
-    Private Sub ReadPS_NKONTR_NPSOLD(ByVal psID As Integer, ByRef tbNKONTR As TextBox, ByRef tbNPSOLD As TextBox)
+    Private Sub ReadPS_NKONTR_NPSOLD(ByVal psID As Integer, ByVal tbNKONTR As TextBox, ByVal tbNPSOLD As TextBox)
         Dim cmd As SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.PS_SELECT_BY_ID", CommandType.StoredProcedure)
         With cmd.Parameters
             .AddWithValue("@BANK_ID", BCCAS.Current.Bank.ID)
@@ -204,7 +204,7 @@ Partial Public Class FrmOplataD
             .AddWithValue("@BANK_ID", BCCAS.Current.Bank.ID)
             .AddWithValue("@KOD_VAL", cmbKOD_VAL.Text.Trim)
             .AddWithValue("@SUM_VAL", CDec(Val(tbSUM_VAL.Text.Trim.Replace(" ", "").Replace(",", "."))))
-            .AddWithValue("@D_VAL", If(tbD_VAL.Text.Trim.Length > 0, CObj(CDate(tbD_VAL.Text.Trim)), CObj(gBaseDate)))
+            .AddWithValue("@D_VAL", If(tbD_VAL.Text.Trim.Length > 0, CObj(BCCAS.Convert.Date.FromString(tbD_VAL.Text.Trim, "dd.MM.yyyy")), CObj(gBaseDate)))
             .Add("@RC", SqlDbType.Int).Direction = ParameterDirection.Output
         End With
 
