@@ -110,8 +110,8 @@ Partial Module Common
     End Function
 
     ''' <summary>
-    ''' On exit: writes the main window's size, position and state (set by VK_Exit) back to the keys
-    ''' ReadBCCASSET reads them from.
+    ''' On exit: writes the main window's size, position and state (set by VK_Exit) and the print,
+    ''' font and informer choices of the main menu back to the keys ReadBCCASSET reads them from.
     ''' </summary>
     Public Sub SaveAndExit()
         SetPrivateIni(gAppName, "StartWight", sStartWight, gBCCASSETFileName)
@@ -119,6 +119,16 @@ Partial Module Common
         SetPrivateIni(gAppName, "StartTop", s_Top, gBCCASSETFileName)
         SetPrivateIni(gAppName, "StartLeft", s_Left, gBCCASSETFileName)
         SetPrivateIni(gAppName, "WinStatus", s_WinStatus, gBCCASSETFileName)
+        SetPrivateIni(gAppName, "PRINT_DUPLEX", If(blnPrintDuplex, "1", "0"), gBCCASSETFileName)
+        SetPrivateIni(gAppName, "VBKPODPISI", If(blnPrint_Podpis_VBK, "1", "0"), gBCCASSETFileName)
+        SetPrivateIni(gAppName, "ConfirmPodpisVBK", If(blnConfirm_Podpis_VBK, "1", "0"), gBCCASSETFileName)
+        SetPrivateIni(gAppName, "PSPODPISI", If(blnPrint_Podpis_PS, "1", "0"), gBCCASSETFileName)
+        SetPrivateIni(gAppName, "SPR_PD_PODPISI", If(blnPrint_Podpis_SPR_PD, "1", "0"), gBCCASSETFileName)
+        SetPrivateIni(gAppName, "SPR_VO_PODPISI", If(blnPrint_Podpis_SPR_VO, "1", "0"), gBCCASSETFileName)
+        SetPrivateIni(gAppName, "GR31VBK_N_DOPSOGL", If(blnPrint_GR31VBK_N_DOPSOGL, "1", "0"), gBCCASSETFileName)
+        SetPrivateIni(gAppName, "GR31PS_N_DOPSOGL", If(blnPrint_GR31PS_N_DOPSOGL, "1", "0"), gBCCASSETFileName)
+        SetPrivateIni(gAppName, "LABELS_BOLD", If(LabelsBold, "1", "0"), gBCCASSETFileName)
+        SetPrivateIni(gAppName, "VK_INF_IntervalCheckUpdate", VK_INF_IntervalCheckUpdate, gBCCASSETFileName)
     End Sub
 
     ''' <summary>
