@@ -93,8 +93,9 @@ Friend Module Jobs
         End Try
     End Sub
 
-    ''' <summary>A new main window as the program makes it (Program.Main), its debug window as Load makes it.</summary>
+    ''' <summary>A new main window as the program makes it (Program.Main: the settings first), its debug window as Load makes it.</summary>
     Public Function MainWindow() As FrmMainNew
+        ReadBCCASSET()
         ' «Что нового» counts as read, so Load does not open it (the start test checks it).
         BCCAS.Current.Inifile.Write("ReadWhatsNew_" & BCCAS.Current.Application.MainVersion, 1)
         FFrmMain = New FrmMainNew()

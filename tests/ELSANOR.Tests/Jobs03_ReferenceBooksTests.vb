@@ -111,6 +111,46 @@ Public Class Jobs03_ReferenceBooksTests
         Assert.Equal(client, CInt(saved(0)("RESIDENT_ID")))
     End Sub
 
+    ' 3.7 Клиенты Банка → Счета в Уполномоченном Банке: an account of the current client.
+    <Fact>
+    Public Sub ClientAccounts_Add()
+        Dim main = MainWindow()
+        Dim client As Integer
+        Try
+            client = CurrentClient(main, "ООО «Счёт»")
+            AddThroughMenu(Of FrmEDIT_SCHET)(main, "mnuSchet_Click", MDI.MDIForm.Scheta,
+                Sub(f)
+                    f.tbN_SCHET.Text = "40702840500000000077"
+                    f.cmbKODV.SelectedIndex = f.cmbKODV.FindStringExact("840")
+                    f.btnSave.PerformClick()
+                End Sub)
+        Finally
+            CloseMainWindow()
+        End Try
+        Dim saved = Named("SCHET_SELECT", "N_SCHET", "40702840500000000077", "@RESIDENT_ID", client)
+        Assert.Single(saved)
+        Assert.Equal("840", saved(0)("KODV").ToString())
+    End Sub
+
+    ' 3.7 An account number must have 20 characters.
+    <Fact>
+    Public Sub ClientAccounts_NumberMustHave20Characters()
+        Dim main = MainWindow()
+        Dim texts As List(Of String)
+        Try
+            CurrentClient(main, "ООО «Короткий счёт»")
+            texts = AddThroughMenu(Of FrmEDIT_SCHET)(main, "mnuSchet_Click", MDI.MDIForm.Scheta,
+                Sub(f)
+                    f.tbN_SCHET.Text = "4070284050"
+                    f.btnSave.PerformClick()
+                End Sub)
+        Finally
+            CloseMainWindow()
+        End Try
+        Assert.Contains(texts, Function(t) t.Contains("В номере счёта должно быть 20 символов."))
+        Assert.Empty(Named("SCHET_SELECT", "N_SCHET", "4070284050"))
+    End Sub
+
     ' 3.8 Клиенты Банка → Счета в Банках-нерезидентах: the list dialog's «Добавить» opens the account card.
     <Fact>
     Public Sub ForeignAccounts_Add()
