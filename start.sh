@@ -12,5 +12,6 @@ db=$!
 trap 'kill $db 2>/dev/null' EXIT
 for i in $(seq 50); do grep -q . data/SqlServer.log 2>/dev/null && break; sleep 0.2; done
 cd src/bin/Debug/net48
-export MONO_IOMAP=all
+locale -a 2>/dev/null | grep -qi '^ru_RU.utf8$' || localedef -i ru_RU -f UTF-8 ru_RU.UTF-8
+export MONO_IOMAP=all LANG=ru_RU.UTF-8
 if [ -n "${DISPLAY:-}" ]; then mono ELSANOR.exe "$@"; else xvfb-run -a mono ELSANOR.exe "$@"; fi

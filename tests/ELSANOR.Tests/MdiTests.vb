@@ -33,8 +33,7 @@ Public Class MdiTests
         Dim firstAccount = Insert("SCHET_INSERT", "@SCHET_ID", "@RESIDENT_ID", first, "@N_SCHET", "40702810000000000001")
         Dim secondAccount = Insert("SCHET_INSERT", "@SCHET_ID", "@RESIDENT_ID", second, "@N_SCHET", "40702810000000000002")
 
-        FFrmMain = New FrmMainNew()
-        FFrmMain.FFrmDebug = New FrmDebug()
+        ShowMain(MainWindow())
         Try
             ' The main window's client list, on the first client, then the two list windows.
             FrmMDI_RESIDENTS.RefreshResidents(RowSelect.Down, first)
@@ -52,8 +51,7 @@ Public Class MdiTests
             Assert.Equal("ООО «Второй»", MDI.CurrentID.RESIDENT_NAME)
             Assert.Equal(secondAccount, MDI.CurrentID.SCHET_ID)
         Finally
-            FFrmMain.Dispose()
-            FFrmMain = Nothing
+            CloseMainWindow()
         End Try
     End Sub
 

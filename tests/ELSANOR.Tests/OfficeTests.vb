@@ -94,4 +94,35 @@ Public Class OfficeTests
         End Try
     End Sub
 
+    ' A list exported to Excel (GALDELIX.ExportToExcel, through CreateObject("Excel.Application")): the workbook
+    ' holds the header and the rows it was given.
+    <Fact>
+    Public Sub ReportExportToExcel_WritesAWorkbookHoldingTheRows()
+        Dim ds As New DataSet
+        Dim t As DataTable = ds.Tables.Add("REPORT")
+        t.Columns.Add("N_PS", GetType(String)) : t.Columns.Add("SUMMA", GetType(Decimal)) : t.Columns.Add("KOL", GetType(Integer)) : t.Columns.Add("D_DOC", GetType(DateTime))
+        t.Rows.Add("00123/0001/0000/1/1 ", 1234.5D, 3, #2021-02-01#)
+        t.Rows.Add("PS2", 10.25D, 0, DBNull.Value)
+        Dim file As String = Path.Combine(Path.GetTempPath(), "ELSANOR_" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Try
+            Using closer As New System.Windows.Forms.Timer With {.Interval = 500} ' the "export done" message box
+                AddHandler closer.Tick, Sub() Application.OpenForms.Cast(Of Form).ToList().ForEach(Sub(f) f.Close())
+                closer.Start()
+                ELSANOR.GALDELIX.ExportToExcel(ds, True, file, False)
+            End Using
+            Using wb As New ClosedXML.Excel.XLWorkbook(file)
+                Dim ws = wb.Worksheet(1)
+                Assert.Equal(New String() {"N_PS", "SUMMA", "KOL", "D_DOC"}, Enumerable.Range(1, 4).Select(Function(c) ws.Cell(1, c).GetString()).ToArray())
+                Assert.Equal("00123/0001/0000/1/1", ws.Cell(2, 1).GetString())
+                Assert.Equal(1234.5, ws.Cell(2, 2).GetDouble())
+                Assert.Equal(3.0, ws.Cell(2, 3).GetDouble())
+                Assert.Equal(#2021-02-01#, ws.Cell(2, 4).GetDateTime())
+                Assert.Equal("PS2", ws.Cell(3, 1).GetString())
+                Assert.True(ws.Cell(3, 4).IsEmpty())
+            End Using
+        Finally
+            IO.File.Delete(file)
+        End Try
+    End Sub
+
 End Class
