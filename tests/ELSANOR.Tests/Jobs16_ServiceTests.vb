@@ -49,4 +49,28 @@ Public Class Jobs16_ServiceTests
             CloseMainWindow()
         End Try
     End Sub
+    ' 16.27 Distribution control: «Печать» in window mode opens a viewer per checked kind (all four by default) and
+    ' hands each its own report, in the direction its radio button chose, with the «all» distribution filter.
+    <Fact>
+    Public Sub DistributionControl_ReportsHandedToTheirViewers()
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmOTCHET_RASPRED)(Sub(f) f.btnPrint.PerformClick())
+                Run(main, "mnuRaspredOtchet_Click")
+            End Using
+            Dim shown = Application.OpenForms.OfType(Of FrmReportViewer)().ToDictionary(
+                Function(v) v.Text.Substring(v.Text.IndexOf(": ") + 2), Function(v) v.CrystalReportViewer3.ReportSource)
+            Assert.Equal(4, shown.Count)
+            Assert.IsType(Of Raspred_IMPORT_TOV__OPLATA_PD)(shown("импорт товаров (Платежи на ПД)"))
+            Assert.IsType(Of Raspred_IMPORT_USL__OPLATA_PD)(shown("импорт услуг (Платежи на ПД)"))
+            Assert.IsType(Of Raspred_EXPORT_TOV__PD_OPLATA)(shown("экспорт товаров (ПД на Платежи)"))
+            Assert.IsType(Of Raspred_EXPORT_USL__PD_OPLATA)(shown("экспорт услуг (ПД на Платежи)"))
+            Assert.Equal(4, FrmOTCHET_RASPRED.RASPRED)
+        Finally
+            For Each v In Application.OpenForms.OfType(Of FrmReportViewer)().ToList()
+                v.Dispose()
+            Next
+            CloseMainWindow()
+        End Try
+    End Sub
 End Class
