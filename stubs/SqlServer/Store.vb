@@ -81,6 +81,7 @@ Public Class SqlStore
         SyncLock gate
             Dim res As New CallResult()
             If CallFunction(name, args, res) Then Return res
+            If name = "DOCUMENTS_CLOSE_OPEN" Then Return CloseOpenDocuments(args)
             Dim info As ProcInfo = Nothing
             procs.TryGetValue(name, info)
             If info Is Nothing Then info = New ProcInfo With {.Table = ""}
@@ -246,6 +247,30 @@ Public Class SqlStore
         tables(name) = t
         Save()
     End Sub
+
+    ''' <summary>DOCUMENTS_CLOSE_OPEN: every document table flagged 1 (@DOGOVOR, @PS, @OPLATA, ...) gets PR_CLOSE
+    ''' ('*' passed, else NULL) on the rows of the given client, of all clients when none is given.</summary>
+    Private Function CloseOpenDocuments(args As List(Of SqlArg)) As CallResult
+        Dim passed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+        For Each a In args
+            passed(a.Name) = a.Value
+        Next
+        For Each kind In {"DOGOVOR", "PS", "OPLATA", "SPR_CONFIRM", "SPR_VAL_OPR", "VIOLATIONS"}
+            Dim t As Table = Nothing
+            If Not passed.ContainsKey(kind) OrElse Normal(passed(kind)) <> "1" OrElse Not tables.TryGetValue(kind, t) Then Continue For
+            For Each r In t.Rows.Where(Function(x) Not passed.ContainsKey("RESIDENT_ID") OrElse Normal(Cell(x, "RESIDENT_ID")) = Normal(passed("RESIDENT_ID")))
+                r("PR_CLOSE") = If(passed.ContainsKey("PR_CLOSE"), passed("PR_CLOSE"), DBNull.Value)
+            Next
+            AddColumn(t, "PR_CLOSE")
+        Next
+        Save()
+        Dim res As New CallResult()
+        Dim rs As New ResultSet()
+        rs.Columns.Add("RC")
+        rs.Rows.Add(New Object() {0})
+        res.Sets.Add(rs)
+        Return res
+    End Function
 
     ' ---------------------------------------------------------------- scalar functions (notes/db.md §1.2, §6)
 

@@ -73,4 +73,34 @@ Public Class Jobs16_ServiceTests
             CloseMainWindow()
         End Try
     End Sub
+    ' 16.4 Mass lock of documents: «закрыть» with «Платежи» ticked for one client closes that client's payments only.
+    <Fact>
+    Public Sub MassLockDocuments_ClosesTheClientsPayments()
+        Dim name = "ООО «Закрытие " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@TYPE", "U")
+        Dim other = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name & "2", "@NAMER_FOR_LIST", name & "2", "@TYPE", "U")
+        Dim paid = Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@N_REFER", "1")
+        Dim kept = Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", other, "@N_REFER", "2")
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmDocClose_Open)(
+                    Sub(f)
+                        f.cmbPr_Close.SelectedIndex = 1
+                        f.cmbResidentsDoc.SelectedIndex = f.cmbResidentsDoc.FindStringExact(name)
+                        For Each c In {f.cbDogovor, f.cbPS, f.cbSpr_Confirm, f.cbSpr_Val_Opr, f.cbViolations}
+                            c.Checked = False
+                        Next
+                        f.cbOplata.Checked = True
+                        Run(f, "btnRunDoc_Click")
+                    End Sub)
+                Run(main, "mnuMassCloseOpenEdit_Click")
+            End Using
+            Dim closed = Function(id As Integer) Rows(db.ConnectionString(), "OPLATA_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CInt(r("OPL_ID")) = id)("PR_CLOSE").ToString()
+            Assert.Equal("*", closed(paid))
+            Assert.Equal("", closed(kept))
+        Finally
+            CloseMainWindow()
+        End Try
+    End Sub
 End Class
