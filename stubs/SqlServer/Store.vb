@@ -35,7 +35,7 @@ Public Class SqlStore
     Private snapshot As Dictionary(Of String, Table)
     Private snapshotOwner As Object
 
-    Private Shared ReadOnly Verbs As String() = {"SELECT", "SEL", "INSERT", "UPDATE", "DELETE", "CLOSE", "AUTHORISE"}
+    Private Shared ReadOnly Verbs As String() = {"SELECT", "SEL", "INSERT", "UPDATE", "SET", "DELETE", "CLOSE", "AUTHORISE"}
 
     Public Sub New(folder As String)
         DataFile = Path.Combine(folder, DatabaseName & ".tsv")
@@ -131,11 +131,11 @@ Public Class SqlStore
                         current(key) = newKey
                     End If
                     AddRow(tableName, t, current)
-                Case "UPDATE", "DELETE", "CLOSE", "AUTHORISE"
+                Case "UPDATE", "SET", "DELETE", "CLOSE", "AUTHORISE"
                     Dim rows = t.Rows.Where(Function(r) IsKeyRow(r, passed, key)).ToList()
                     For Each r In rows
                         Select Case verb
-                            Case "UPDATE"
+                            Case "UPDATE", "SET"
                                 For Each kv In passed
                                     If Not IsStatus(kv.Key) Then r(kv.Key) = kv.Value : AddColumn(t, kv.Key)
                                 Next

@@ -103,4 +103,31 @@ Public Class Jobs16_ServiceTests
             CloseMainWindow()
         End Try
     End Sub
+    ' 16.5 Mass set of the «periodic fixed payment» flag: the payments of the chosen UK get it, others keep none.
+    <Fact>
+    Public Sub MassSetPrizFix_SetsTheFlagOnTheChosenUksPayments()
+        Dim name = "ООО «Фикс " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@TYPE", "U")
+        Dim uk = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", "16050001/1481/0000/2/1", "@NAMER", name)
+        Dim otherUk = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", "16050002/1481/0000/2/1", "@NAMER", name)
+        Dim paid = Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@PS_ID", uk)
+        Dim kept = Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@PS_ID", otherUk)
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmSetPRIZ_FIXAllPS)(
+                    Sub(f)
+                        f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(name)
+                        f.gridPS.ChooseRow(f.gridPS.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PS_ID").Value) = uk).Index, True)
+                        Run(f, "btnSetPRIZ_FIX_Click")
+                    End Sub)
+                Run(main, "mnuMassSetPrizFix_Click")
+            End Using
+            Dim flag = Function(id As Integer) Rows(db.ConnectionString(), "OPLATA_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CInt(r("OPL_ID")) = id)("PRIZ_FIX").ToString()
+            Assert.Equal("*", flag(paid))
+            Assert.Equal("", flag(kept))
+        Finally
+            CloseMainWindow()
+        End Try
+    End Sub
 End Class
