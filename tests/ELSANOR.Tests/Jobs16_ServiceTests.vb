@@ -130,4 +130,30 @@ Public Class Jobs16_ServiceTests
             CloseMainWindow()
         End Try
     End Sub
+    ' 16.6 Mass fill of PD information: the date the statistical form was presented goes onto the chosen PD only.
+    <Fact>
+    Public Sub MassFillPdInfo_SetsTheDateOnTheChosenPd()
+        Dim name = "ООО «ПД " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@TYPE", "U")
+        Dim chosen = Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@PD_ID", "@RESIDENT_ID", client, "@N_GTD", "10000000/010124/0000001")
+        Dim kept = Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@PD_ID", "@RESIDENT_ID", client, "@N_GTD", "10000000/010124/0000002")
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmSet_Rekv_PD)(
+                    Sub(f)
+                        f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(name)
+                        Run(f, "btnFiltr_Click")
+                        f.gridPD.ChooseRow(f.gridPD.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PD_ID").Value) = chosen).Index, True)
+                        Run(f, "btnRun_Click")
+                    End Sub)
+                Run(main, "mnuMassSetPDInfo_Click")
+            End Using
+            Dim stat = Function(id As Integer) Rows(db.ConnectionString(), "SPR_CONFIRM_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CInt(r("PD_ID")) = id)("D_PRED_STAT")
+            Assert.Equal(gBaseDate.Date, CDate(stat(chosen)).Date)
+            Assert.True(IsDBNull(stat(kept)))
+        Finally
+            CloseMainWindow()
+        End Try
+    End Sub
 End Class
