@@ -1,0 +1,159 @@
+' Group 16 of notes/jobs.md: the Service menu (mass operations, loading, transfer, distribution, stream printing),
+' through the main window's own menu handlers and the forms they open.
+
+<Collection("Database")>
+Public Class Jobs16_ServiceTests
+    Private ReadOnly db As DatabaseFixture
+
+    Public Sub New(db As DatabaseFixture)
+        Me.db = db
+    End Sub
+
+    ' 16.13 Both «Загрузка информации из другого филиала» items only tell that the function is unavailable (6663-У).
+    <Fact>
+    Public Sub LoadFromAnotherBranch_OnlyTellsUnavailable()
+        Dim main = MainWindow()
+        Try
+            Dim answers As New ModalAnswers()
+            Using answers
+                Run(main, "mnuFilialAcceptUK_Click")
+                Run(main, "mnuFilialAcceptDogovor_Click")
+            End Using
+            Assert.Equal(2, answers.Texts.Count)
+            Assert.All(answers.Texts, Sub(t) Assert.Contains("6663-У", t))
+            Assert.Empty(Application.OpenForms.OfType(Of FrmMovePS))
+            Assert.Empty(Application.OpenForms.OfType(Of FrmMoveDogovor))
+        Finally
+            CloseMainWindow()
+        End Try
+    End Sub
+
+    ' 16.16 Text-file loading settings: the encoding and the protocol switch are saved to the settings file.
+    <Fact>
+    Public Sub TextFileLoadingSettings_SavedToSettingsFile()
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmTuning)(
+                Sub(f)
+                    f.cmbFileFormat.SelectedIndex = f.cmbFileFormat.FindStringExact("MS-DOS")
+                    f.chkMakeProtokolOnLoad.Checked = True
+                    f.BtnSaveAndExit.PerformClick()
+                End Sub)
+                Run(main, "mnuCSVLoadTuner_Click")
+            End Using
+            Assert.Equal("MS-DOS", GetPrivateIni(gAppName, "CSV_FormatFile", gBCCASSETFileName))
+            Assert.Equal("1", GetPrivateIni(gAppName, "MakeFileProtokolOnLoad", gBCCASSETFileName))
+            Assert.Equal("MS-DOS", gCSVFormatFile)
+            Assert.True(gMakeProtokolOnLoad)
+        Finally
+            CloseMainWindow()
+        End Try
+    End Sub
+    ' 16.27 Distribution control: «Печать» in window mode opens a viewer per checked kind (all four by default) and
+    ' hands each its own report, in the direction its radio button chose, with the «all» distribution filter.
+    <Fact>
+    Public Sub DistributionControl_ReportsHandedToTheirViewers()
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmOTCHET_RASPRED)(Sub(f) f.btnPrint.PerformClick())
+                Run(main, "mnuRaspredOtchet_Click")
+            End Using
+            Dim shown = Application.OpenForms.OfType(Of FrmReportViewer)().ToDictionary(
+                Function(v) v.Text.Substring(v.Text.IndexOf(": ") + 2), Function(v) v.CrystalReportViewer3.ReportSource)
+            Assert.Equal(4, shown.Count)
+            Assert.IsType(Of Raspred_IMPORT_TOV__OPLATA_PD)(shown("импорт товаров (Платежи на ПД)"))
+            Assert.IsType(Of Raspred_IMPORT_USL__OPLATA_PD)(shown("импорт услуг (Платежи на ПД)"))
+            Assert.IsType(Of Raspred_EXPORT_TOV__PD_OPLATA)(shown("экспорт товаров (ПД на Платежи)"))
+            Assert.IsType(Of Raspred_EXPORT_USL__PD_OPLATA)(shown("экспорт услуг (ПД на Платежи)"))
+            Assert.Equal(4, FrmOTCHET_RASPRED.RASPRED)
+        Finally
+            For Each v In Application.OpenForms.OfType(Of FrmReportViewer)().ToList()
+                v.Dispose()
+            Next
+            CloseMainWindow()
+        End Try
+    End Sub
+    ' 16.4 Mass lock of documents: «закрыть» with «Платежи» ticked for one client closes that client's payments only.
+    <Fact>
+    Public Sub MassLockDocuments_ClosesTheClientsPayments()
+        Dim name = "ООО «Закрытие " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@TYPE", "U")
+        Dim other = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name & "2", "@NAMER_FOR_LIST", name & "2", "@TYPE", "U")
+        Dim paid = Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@N_REFER", "1")
+        Dim kept = Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", other, "@N_REFER", "2")
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmDocClose_Open)(
+                    Sub(f)
+                        f.cmbPr_Close.SelectedIndex = 1
+                        f.cmbResidentsDoc.SelectedIndex = f.cmbResidentsDoc.FindStringExact(name)
+                        For Each c In {f.cbDogovor, f.cbPS, f.cbSpr_Confirm, f.cbSpr_Val_Opr, f.cbViolations}
+                            c.Checked = False
+                        Next
+                        f.cbOplata.Checked = True
+                        Run(f, "btnRunDoc_Click")
+                    End Sub)
+                Run(main, "mnuMassCloseOpenEdit_Click")
+            End Using
+            Dim closed = Function(id As Integer) Rows(db.ConnectionString(), "OPLATA_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CInt(r("OPL_ID")) = id)("PR_CLOSE").ToString()
+            Assert.Equal("*", closed(paid))
+            Assert.Equal("", closed(kept))
+        Finally
+            CloseMainWindow()
+        End Try
+    End Sub
+    ' 16.5 Mass set of the «periodic fixed payment» flag: the payments of the chosen UK get it, others keep none.
+    <Fact>
+    Public Sub MassSetPrizFix_SetsTheFlagOnTheChosenUksPayments()
+        Dim name = "ООО «Фикс " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@TYPE", "U")
+        Dim uk = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", "16050001/1481/0000/2/1", "@NAMER", name)
+        Dim otherUk = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", "16050002/1481/0000/2/1", "@NAMER", name)
+        Dim paid = Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@PS_ID", uk)
+        Dim kept = Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@PS_ID", otherUk)
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmSetPRIZ_FIXAllPS)(
+                    Sub(f)
+                        f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(name)
+                        f.gridPS.ChooseRow(f.gridPS.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PS_ID").Value) = uk).Index, True)
+                        Run(f, "btnSetPRIZ_FIX_Click")
+                    End Sub)
+                Run(main, "mnuMassSetPrizFix_Click")
+            End Using
+            Dim flag = Function(id As Integer) Rows(db.ConnectionString(), "OPLATA_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CInt(r("OPL_ID")) = id)("PRIZ_FIX").ToString()
+            Assert.Equal("*", flag(paid))
+            Assert.Equal("", flag(kept))
+        Finally
+            CloseMainWindow()
+        End Try
+    End Sub
+    ' 16.6 Mass fill of PD information: the date the statistical form was presented goes onto the chosen PD only.
+    <Fact>
+    Public Sub MassFillPdInfo_SetsTheDateOnTheChosenPd()
+        Dim name = "ООО «ПД " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@TYPE", "U")
+        Dim chosen = Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@PD_ID", "@RESIDENT_ID", client, "@N_GTD", "10000000/010124/0000001")
+        Dim kept = Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@PD_ID", "@RESIDENT_ID", client, "@N_GTD", "10000000/010124/0000002")
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmSet_Rekv_PD)(
+                    Sub(f)
+                        f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(name)
+                        Run(f, "btnFiltr_Click")
+                        f.gridPD.ChooseRow(f.gridPD.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PD_ID").Value) = chosen).Index, True)
+                        Run(f, "btnRun_Click")
+                    End Sub)
+                Run(main, "mnuMassSetPDInfo_Click")
+            End Using
+            Dim stat = Function(id As Integer) Rows(db.ConnectionString(), "SPR_CONFIRM_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CInt(r("PD_ID")) = id)("D_PRED_STAT")
+            Assert.Equal(gBaseDate.Date, CDate(stat(chosen)).Date)
+            Assert.True(IsDBNull(stat(kept)))
+        Finally
+            CloseMainWindow()
+        End Try
+    End Sub
+End Class
