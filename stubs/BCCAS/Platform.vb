@@ -12,6 +12,8 @@ Namespace BCCAS
         OK = 0
         Complete = 0
         Completed = 0
+        ' The registered-contracts window takes Undefined for the success of its own steps (FrmMDI_UK).
+        Undefined = 0
         Info = 1
         Warning = 2
         WarningMessage = 2
@@ -29,7 +31,6 @@ Namespace BCCAS
         Cancelled = 7
         ByPass = 8
         Blocked = 9
-        Undefined = 10
     End Enum
 
     ''' <summary>Return codes of the stored procedures.</summary>

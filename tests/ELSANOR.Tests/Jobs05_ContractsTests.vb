@@ -1,0 +1,83 @@
+' Group 5: contracts and credit agreements (Документы → Контракты (договоры)), through FrmMDI_DOGOVOR.
+
+<Collection("Database")>
+Public Class Jobs05_ContractsTests
+    Private ReadOnly db As DatabaseFixture
+
+    Public Sub New(db As DatabaseFixture)
+        Me.db = db
+    End Sub
+
+    ''' <summary>
+    ''' A contract (type 1) as FrmDOGOVOR_Contract saves it; LAST_DOG_NPP and IS_CONTRACT are the columns the
+    ''' list procedure works out for each contract.
+    ''' </summary>
+    Private Shared Function Contract(jobs As DocumentJobs, residentID As Integer, nKontr As String) As Integer
+        Return jobs.Insert("DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", residentID, "@DOG_NPP", 1, "@LAST_DOG_NPP", 1, "@IS_CONTRACT", 1,
+                           "@VID_KONTR", "1", "@N_KONTR", nKontr, "@D_KONTR", New Date(2024, 1, 10), "@KVALK", "840", "@SUMK", 1000D)
+    End Function
+
+    Private Shared Function Listed(grid As BCCAS.Data.GridView) As List(Of Integer)
+        Return CType(grid, DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("DOG_ID").Value)).OrderBy(Function(x) x).ToList()
+    End Function
+
+    <Fact>
+    Public Sub BrowseContracts_ListsTheCurrentClientsContracts() ' 5.1
+        Using jobs As New DocumentJobs(db)
+            Dim a = Contract(jobs, jobs.ResidentID, "К-1")
+            Dim b = Contract(jobs, jobs.ResidentID, "К-2")
+            Contract(jobs, jobs.ResidentID + 1000, "К-3")
+
+            Dim frm = jobs.Open(Of FrmMDI_DOGOVOR)(MDI.MDIForm.Dogovor)
+
+            Assert.Equal({a, b}, Listed(frm.Table))
+            Assert.Contains(MDI.CurrentID.DOG_ID, {a, b})
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DeleteContract_AfterTheUsersYes_RemovesItWithItsAddenda() ' 5.7
+        Using jobs As New DocumentJobs(db)
+            Dim a = Contract(jobs, jobs.ResidentID, "К-1")
+            Dim frm = jobs.Open(Of FrmMDI_DOGOVOR)(MDI.MDIForm.Dogovor)
+
+            jobs.Answering(Sub() frm.Delete(), DialogResult.Yes)
+
+            Assert.Equal(0, jobs.Rows("DOGOVOR_SELECT_BY_ID", "@DOG_ID", a).Rows.Count)
+            Assert.Empty(Listed(frm.Table))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ContractHistory_ShowsTheAddendaOfTheCurrentContract() ' 5.8
+        Using jobs As New DocumentJobs(db)
+            Dim a = Contract(jobs, jobs.ResidentID, "К-1")
+            Dim frm = jobs.Open(Of FrmMDI_DOGOVOR)(MDI.MDIForm.Dogovor)
+
+            DocumentJobs.Handler(frm, "DogovorHistory")
+
+            Assert.False(frm.SplitContainerDogovor.Panel2Collapsed)
+            Assert.Equal({a}, Listed(frm.GridNPP))
+
+            DocumentJobs.Handler(frm, "DogovorHistory")
+            Assert.True(frm.SplitContainerDogovor.Panel2Collapsed)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LockAndAuthoriseContract_SetTheMarks() ' 4.2/4.3 on contracts
+        Using jobs As New DocumentJobs(db)
+            Dim a = Contract(jobs, jobs.ResidentID, "К-1")
+            Dim frm = jobs.Open(Of FrmMDI_DOGOVOR)(MDI.MDIForm.Dogovor)
+
+            jobs.Answering(Sub() frm.Lock())
+            jobs.Answering(Sub() frm.Authorise())
+
+            Dim row = jobs.Rows("DOGOVOR_SELECT_BY_ID", "@DOG_ID", a).Rows(0)
+            Assert.Equal("*", CStr(row("PR_CLOSE")))
+            Assert.False(IsDBNull(row("D_AUTHORISE")))
+            Assert.Empty(jobs.Messages)
+        End Using
+    End Sub
+
+End Class

@@ -1,0 +1,101 @@
+' Group 7: payments (Документы → Платежи), driven through the list window FrmMDI_OPLATA as the menu opens it.
+
+<Collection("Database")>
+Public Class Jobs07_PaymentsTests
+    Private ReadOnly db As DatabaseFixture
+
+    Public Sub New(db As DatabaseFixture)
+        Me.db = db
+    End Sub
+
+    Private Shared Function Payment(jobs As DocumentJobs, residentID As Integer, npp As Integer, direction As String, valp As String, sump As Decimal, valk As String, sumk As Decimal) As Integer
+        Return jobs.Insert("OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", residentID, "@NPP", npp, "@D_REFER", New Date(2024, 3, npp),
+                           "@DIRECTION", direction, "@KODOP", "10100", "@VALP", valp, "@SUMP", sump, "@VALK", valk, "@SUMK", sumk)
+    End Function
+
+    Private Shared Function Listed(frm As FrmMDI_OPLATA) As List(Of Integer)
+        Return CType(frm.Table, DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("OPL_ID").Value)).ToList()
+    End Function
+
+    <Fact>
+    Public Sub BrowsePayments_ListsTheCurrentClientsPayments() ' 7.1
+        Using jobs As New DocumentJobs(db)
+            Dim first = Payment(jobs, jobs.ResidentID, 1, "1", "840", 100D, "840", 100D)
+            Dim second = Payment(jobs, jobs.ResidentID, 2, "2", "978", 50D, "978", 50D)
+            Payment(jobs, jobs.ResidentID + 1000, 3, "1", "840", 1D, "840", 1D)
+
+            Dim frm = jobs.Open(Of FrmMDI_OPLATA)(MDI.MDIForm.Oplata)
+
+            Assert.Equal({first, second}, Listed(frm).OrderBy(Function(x) x).ToArray())
+            Assert.Contains(MDI.CurrentID.OPL_ID, {first, second})
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DeletePayment_AfterTheUsersYes_RemovesItFromTheDatabaseAndTheList() ' 7.5
+        Using jobs As New DocumentJobs(db)
+            Dim opl = Payment(jobs, jobs.ResidentID, 1, "1", "840", 100D, "840", 100D)
+            Dim frm = jobs.Open(Of FrmMDI_OPLATA)(MDI.MDIForm.Oplata)
+
+            jobs.Answering(Sub() frm.Delete(), DialogResult.No)
+            Assert.Equal(1, jobs.Rows("OPLATA_SEL_BY_ID", "@OPL_ID", opl).Rows.Count)
+
+            jobs.Answering(Sub() frm.Delete(), DialogResult.Yes)
+            Assert.Equal(0, jobs.Rows("OPLATA_SEL_BY_ID", "@OPL_ID", opl).Rows.Count)
+            Assert.Empty(Listed(frm))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SortPayments_RenumbersThroughOplataSortNppAndReportsIt() ' 7.6
+        Using jobs As New DocumentJobs(db)
+            Payment(jobs, jobs.ResidentID, 1, "1", "840", 100D, "840", 100D)
+            Dim frm = jobs.Open(Of FrmMDI_OPLATA)(MDI.MDIForm.Oplata)
+
+            jobs.Answering(Sub() frm.Sort(), DialogResult.Yes, DialogResult.OK)
+
+            Assert.Equal(2, jobs.Messages.Count)
+            Assert.Contains("упорядочены в календарной последовательности", jobs.Messages(1))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PaymentTotals_SumIncomingAndOutgoingPerCurrency() ' 7.7
+        Using jobs As New DocumentJobs(db)
+            Payment(jobs, jobs.ResidentID, 1, "1", "840", 100D, "840", 100D)
+            Payment(jobs, jobs.ResidentID, 2, "1", "840", 20D, "978", 18D)
+            Payment(jobs, jobs.ResidentID, 3, "2", "840", 30D, "840", 30D)
+            Dim frm = jobs.Open(Of FrmMDI_OPLATA)(MDI.MDIForm.Oplata)
+
+            DocumentJobs.Handler(frm, "OplataTotalSum")
+
+            Dim totals = DirectCast(frm.GetType().GetField("TOTAL", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm), DataTable)
+            Dim usd = totals.Select("VAL = '840'").Single()
+            Assert.Equal(120D, CDec(usd("VALP_SUM_IN")))
+            Assert.Equal(30D, CDec(usd("VALP_SUM_OUT")))
+            Assert.Equal(100D, CDec(usd("VALK_SUM_IN")))
+            Dim eur = totals.Select("VAL = '978'").Single()
+            Assert.Equal(18D, CDec(eur("VALK_SUM_IN")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LockAndAuthorisePayment_SetTheMarksTheListShows() ' 4.2/4.3 on payments
+        Using jobs As New DocumentJobs(db)
+            Dim opl = Payment(jobs, jobs.ResidentID, 1, "1", "840", 100D, "840", 100D)
+            Dim frm = jobs.Open(Of FrmMDI_OPLATA)(MDI.MDIForm.Oplata)
+
+            jobs.Answering(Sub() frm.Lock())
+            jobs.Answering(Sub() frm.Authorise())
+
+            Dim row = jobs.Rows("OPLATA_SEL_BY_ID", "@OPL_ID", opl).Rows(0)
+            Assert.Equal("*", CStr(row("PR_CLOSE")))
+            Assert.False(IsDBNull(row("D_AUTHORISE")))
+            Dim status = FFrmMain.GetActiveMDIRowStatus(frm.Table)
+            Assert.True(status.IsLOCK)
+            Assert.True(status.IsAUTH)
+            Assert.Empty(jobs.Messages)
+        End Using
+    End Sub
+
+End Class

@@ -1,0 +1,77 @@
+' Group 8: currency operations (ВО) and their certificates (СВО), through the list windows FrmMDI_VO and FrmMDI_SVO.
+
+<Collection("Database")>
+Public Class Jobs08_CurrencyOperationsTests
+    Private ReadOnly db As DatabaseFixture
+
+    Public Sub New(db As DatabaseFixture)
+        Me.db = db
+    End Sub
+
+    ''' <summary>One operation of a certificate (form 181-И), saved as FrmSPR_VAL_OPRD_181I saves it.</summary>
+    Private Shared Function Operation(jobs As DocumentJobs, residentID As Integer, sprID As Integer, nUved As String) As Integer
+        Return jobs.Insert("SPR_VAL_OPR_INSERT", "@VO_ID", "@RESIDENT_ID", residentID, "@SPR_ID", sprID, "@PRIZ_138", "2",
+                           "@N_UVED", nUved, "@D_SPR", New Date(2024, 4, 1), "@D_PRED", New Date(2024, 4, 2), "@NPP", 1,
+                           "@DIRECTION", "1", "@KODOP", "10100", "@VALP", "840", "@SUMP", 10D)
+    End Function
+
+    Private Shared Function Listed(grid As BCCAS.Data.GridView, column As String) As List(Of Integer)
+        Return CType(grid, DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells(column).Value)).OrderBy(Function(x) x).ToList()
+    End Function
+
+    <Fact>
+    Public Sub BrowseOperations_ListsTheCurrentClientsOperations() ' 8.1
+        Using jobs As New DocumentJobs(db)
+            Dim a = Operation(jobs, jobs.ResidentID, 1, "1")
+            Dim b = Operation(jobs, jobs.ResidentID, 2, "2")
+            Operation(jobs, jobs.ResidentID + 1000, 3, "3")
+
+            Dim frm = jobs.Open(Of FrmMDI_VO)(MDI.MDIForm.VO)
+
+            Assert.Equal({a, b}, Listed(frm.Table, "VO_ID"))
+            Assert.Contains(MDI.CurrentID.VO_ID, {a, b})
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub BrowseCertificates_ListsCertificatesAndTheOperationsOfTheCurrentOne() ' 8.2
+        Using jobs As New DocumentJobs(db)
+            Dim a = Operation(jobs, jobs.ResidentID, 7, "7")
+
+            Dim frm = jobs.Open(Of FrmMDI_SVO)(MDI.MDIForm.SVO)
+
+            Assert.Equal({7}, Listed(frm.Table, "SPR_ID"))
+            Assert.Equal({a}, Listed(frm.GridVO, "VO_ID"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DeleteOperation_AfterTheUsersYes_RemovesIt() ' 8.6
+        Using jobs As New DocumentJobs(db)
+            Dim a = Operation(jobs, jobs.ResidentID, 1, "1")
+            Dim frm = jobs.Open(Of FrmMDI_VO)(MDI.MDIForm.VO)
+
+            jobs.Answering(Sub() frm.Delete(), DialogResult.Yes)
+
+            Assert.Equal(0, jobs.Rows("SPR_VAL_OPR_SELECT_BY_ID", "@VO_ID", a).Rows.Count)
+            Assert.Empty(Listed(frm.Table, "VO_ID"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LockAndAuthoriseOperation_SetTheMarks() ' 4.2/4.3 on operations
+        Using jobs As New DocumentJobs(db)
+            Dim a = Operation(jobs, jobs.ResidentID, 1, "1")
+            Dim frm = jobs.Open(Of FrmMDI_VO)(MDI.MDIForm.VO)
+
+            jobs.Answering(Sub() frm.Lock())
+            jobs.Answering(Sub() frm.Authorise())
+
+            Dim row = jobs.Rows("SPR_VAL_OPR_SELECT_BY_ID", "@VO_ID", a).Rows(0)
+            Assert.Equal("*", CStr(row("PR_CLOSE")))
+            Assert.False(IsDBNull(row("D_AUTHORISE")))
+            Assert.Empty(jobs.Messages)
+        End Using
+    End Sub
+
+End Class
