@@ -15,7 +15,7 @@ Partial Public Class FrmMainNew
         If f Is Nothing Then
             btnAdd.Visible = True
             btnAdd.Enabled = False
-            btnAdd.DropDown = Nothing
+            btnAdd.DropDown = New ToolStripDropDown()
             btnAdd.DropDownButtonWidth = 0
             btnEdit.Enabled = False
             btnDelete.Enabled = False
@@ -67,7 +67,7 @@ Partial Public Class FrmMainNew
             btnAdd.DropDownButtonWidth = 10
         Else
             btnAdd.Text = "Добавить"
-            btnAdd.DropDown = Nothing
+            btnAdd.DropDown = New ToolStripDropDown()
             btnAdd.DropDownButtonWidth = 0
         End If
 

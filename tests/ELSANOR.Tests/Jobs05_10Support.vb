@@ -20,7 +20,6 @@ Public Class DocumentJobs
         FFrmMain = New FrmMainNew()
         FFrmMain.FFrmDebug = New FrmDebug()
         FrmMDI_RESIDENTS.RefreshResidents(BCCAS.Data.RowSelect.Down, ResidentID)
-        FFrmMain.OpenMDIForm(MDI.MDIForm.Residents)
         Assert.Equal(ResidentID, MDI.CurrentID.RESIDENT_ID)
     End Sub
 
@@ -56,9 +55,13 @@ Public Class DocumentJobs
         End Using
     End Function
 
-    ''' <summary>The list window of a register, opened as the menu opens it.</summary>
+    ''' <summary>
+    ''' The list window of a register, opened as the menu opens it. Under Mono the window is not yet among the
+    ''' main window's MDI children while it loads, so its own load finds it closed: it is read again as after an edit.
+    ''' </summary>
     Public Function Open(Of T As Form)(form As MDI.MDIForm) As T
         FFrmMain.OpenMDIForm(form)
+        MDI.EditDocument(form)
         Return DirectCast(FFrmMain.GetMDIForm(form), T)
     End Function
 
@@ -66,12 +69,12 @@ Public Class DocumentJobs
     ''' Runs a step of the program; each message box it shows is answered with the given button (the first
     ''' answer for the first box, the last one for any later box) and its text kept in Messages.
     ''' </summary>
-    Public Sub Answering(step As Action, ParamArray answers As DialogResult())
-        Driving(Of Form)(step, Nothing, answers)
+    Public Sub Answering(work As System.Action, ParamArray answers As DialogResult())
+        Driving(Of Form)(work, Nothing, answers)
     End Sub
 
     ''' <summary>As Answering; the dialog of type T the step opens is handed once to drive (the user's input).</summary>
-    Public Sub Driving(Of T As Form)(step As Action, drive As Action(Of T), ParamArray answers As DialogResult())
+    Public Sub Driving(Of T As Form)(work As System.Action, drive As System.Action(Of T), ParamArray answers As DialogResult())
         Dim n = 0
         Dim driven = False
         Using closer As New Timer With {.Interval = 200}
@@ -91,7 +94,7 @@ Public Class DocumentJobs
                     Next
                 End Sub
             closer.Start()
-            step()
+            work()
         End Using
     End Sub
 
