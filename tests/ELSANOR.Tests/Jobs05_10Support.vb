@@ -20,6 +20,7 @@ Public Class DocumentJobs
         FFrmMain = New FrmMainNew()
         FFrmMain.FFrmDebug = New FrmDebug()
         FrmMDI_RESIDENTS.RefreshResidents(BCCAS.Data.RowSelect.Down, ResidentID)
+        MDI.SelectDocument(MDI.MDIForm.Residents)
         Assert.Equal(ResidentID, MDI.CurrentID.RESIDENT_ID)
     End Sub
 
