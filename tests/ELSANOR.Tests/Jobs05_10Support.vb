@@ -57,13 +57,17 @@ Public Class DocumentJobs
     End Function
 
     ''' <summary>
-    ''' The list window of a register, opened as the menu opens it. Under Mono the window is not yet among the
-    ''' main window's MDI children while it loads, so its own load finds it closed: it is read again as after an edit.
+    ''' The list window of a register, opened as the menu opens it, on the rows seeded since the client was chosen
+    ''' (the main window's lists are reread as after an edit). The test's main window is never shown, so the
+    ''' window's load is raised as showing it would.
     ''' </summary>
     Public Function Open(Of T As Form)(form As MDI.MDIForm) As T
-        FFrmMain.OpenMDIForm(form)
         MDI.EditDocument(form)
-        Return DirectCast(FFrmMain.GetMDIForm(form), T)
+        FFrmMain.OpenMDIForm(form)
+        Dim frm = DirectCast(FFrmMain.GetMDIForm(form), T)
+        GetType(Form).GetMethod("OnLoad", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, {EventArgs.Empty})
+        MDI.EditDocument(form)
+        Return frm
     End Function
 
     ''' <summary>
