@@ -164,11 +164,11 @@ Partial Public Class FrmMDI_DOGOVOR
         End If
 
     End Sub
-    Private Sub FrmMDI_DOGOVOR_Resize(sender As Object, e As EventArgs)
+    Private Sub FrmMDI_DOGOVOR_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         AutoSizeBottomTable()
     End Sub
 
-    Private Sub FrmMDI_DOGOVOR_Load(sender As Object, e As EventArgs)
+    Private Sub FrmMDI_DOGOVOR_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim legend As Dictionary(Of Drawing.Color, String)
         legend = New Dictionary(Of Drawing.Color, String)
         legend.Add(Drawing.Color.Black, "Контракты (Договоры) с присвоенным УНК")

@@ -54,10 +54,12 @@ Public Class Jobs05_ContractsTests
             Dim a = Contract(jobs, jobs.ResidentID, "К-1")
             Dim frm = jobs.Open(Of FrmMDI_DOGOVOR)(MDI.MDIForm.Dogovor)
 
+            If Not frm.SplitContainerDogovor.Panel2Collapsed Then DocumentJobs.Handler(frm, "DogovorHistory")
+            Assert.Equal(0, CType(frm.GridNPP, DataGridView).Rows.Count)
             DocumentJobs.Handler(frm, "DogovorHistory")
 
             Assert.False(frm.SplitContainerDogovor.Panel2Collapsed)
-            Assert.Equal({a}, Listed(frm.GridNPP))
+            Assert.Equal({1}, CType(frm.GridNPP, DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("DOG_NPP").Value)).ToArray())
 
             DocumentJobs.Handler(frm, "DogovorHistory")
             Assert.True(frm.SplitContainerDogovor.Panel2Collapsed)

@@ -11,7 +11,7 @@ Public Class Jobs09_ConfirmingDocumentsTests
     ''' <summary>A confirming document of a certificate (form 181-И), saved as FrmSPR_CONFIRMD_181I saves it.</summary>
     Private Shared Function Document(jobs As DocumentJobs, residentID As Integer, sprID As Integer, nGtd As String,
                                      valp As String, sump As Decimal, valk As String, sumk As Decimal, Optional notCalc As Object = Nothing) As Integer
-        Return jobs.Insert("SPR_CONFIRM_INSERT", "@PD_ID", "@RESIDENT_ID", residentID, "@SPR_ID", sprID, "@PRIZ_138", "2",
+        Return jobs.Insert("SPR_CONFIRM_INSERT", "@PD_ID", "@RESIDENT_ID", residentID, "@SPR_ID", sprID, "@PS_ID", 1, "@PRIZ_138", "2",
                            "@N_GTD", nGtd, "@D_DOC", New Date(2024, 5, 1), "@D_PRED", New Date(2024, 5, 2), "@NPP", 1, "@KODD", "01_3",
                            "@VALP", valp, "@SUMP", sump, "@VALK", valk, "@SUMK", sumk, "@PR_NOT_CALC", If(notCalc, DBNull.Value))
     End Function
