@@ -46,7 +46,8 @@ Public Class GapsDbfTests
         Dim id As Integer
         Using con As New SqlClient.SqlConnection(db.ConnectionString())
             con.Open()
-            Dim cmd As New SqlClient.SqlCommand("EXECUTE ZAPROS_KFM_ALL_INSERT @RESIDENT_ID = 1, @NUMB_P = 7, @VO = '6001', @CURREN = '840', @SUM = 1500.25, @SUME = 1500.25, @DATA = '20240110', @PRIM = 'Оплата по контракту', @ZAPROS_KFM_ALL_ID = 0", con)
+            Dim cmd As New SqlClient.SqlCommand("EXECUTE ZAPROS_KFM_ALL_INSERT @RESIDENT_ID = 1, @NUMB_P = 7, @VO = '6001', @CURREN = '840', @SUM = 1500.25, @SUME = 1500.25, @DATA = @DATA, @PRIM = 'Оплата по контракту', @ZAPROS_KFM_ALL_ID = 0", con)
+            cmd.Parameters.AddWithValue("@DATA", #2024-01-10#)
             Using r = cmd.ExecuteReader()
                 r.Read()
                 id = CInt(r("ZAPROS_KFM_ALL_ID"))
@@ -55,6 +56,7 @@ Public Class GapsDbfTests
 
         Dim folder As String = Path.Combine(Path.GetTempPath(), "ELSANOR_DBF_" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
+        TSGrids.MakeTSForGrid("Frm321P_SEND")
         Using frm As New Frm321P
             frm.TxtFilePath.Text = folder
             frm.TxtDATE_Z.Text = "15.01.2024"
@@ -75,8 +77,13 @@ Public Class GapsDbfTests
             frm.CreateControl()
             Frm321P.sACTION = "2"
 
-            Dim rc = GetType(Frm321P).GetMethod("MakeRepDBFFile", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, Nothing)
-            Assert.Equal(0, rc)
+            ' An error box would stop the run: it is closed and the test fails on the result.
+            Using closer As New Timer With {.Interval = 2000}
+                AddHandler closer.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(f) f IsNot frm).ToList().ForEach(Sub(f) f.Close())
+                closer.Start()
+                Dim rc = GetType(Frm321P).GetMethod("MakeRepDBFFile", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, Nothing)
+                Assert.Equal(0, rc)
+            End Using
         End Using
 
         Dim bytes As Byte() = File.ReadAllBytes(Path.Combine(folder, "REP00001.011"))
