@@ -39,4 +39,78 @@ Public Class Jobs13_ExchangeTests
         Assert.DoesNotContain(Rows(db.ConnectionString(), "SEND_LOG_VBK_4212U_SELECT").Rows.Cast(Of DataRow), Function(r) CInt(r("ID")) = id)
     End Sub
 
+
+    ' 14.5 Список сформированных квитанций о принятии (непринятии) ЭС: the chosen receipts are unloaded to files,
+    ' with a protocol.
+    <Fact>
+    Public Sub FtsReceiptList_UnloadsTheChosenReceipts()
+        ReadBCCASSET()
+        Dim name = "KVIT_" & Guid.NewGuid().ToString("N").Substring(0, 8) & ".xml"
+        Dim body = Text.Encoding.GetEncoding(1251).GetBytes("<?xml version=""1.0"" encoding=""windows-1251""?><Квитанция/>")
+        Using con As New SqlClient.SqlConnection(db.ConnectionString())
+            con.Open()
+            Dim cmd As New SqlClient.SqlCommand("GTD_KVIT_INSERT", con) With {.CommandType = CommandType.StoredProcedure}
+            cmd.Parameters.AddWithValue("@BANK_ID", 1)
+            cmd.Parameters.AddWithValue("@NFILE_ESDT", "ESDT_" & name)
+            cmd.Parameters.AddWithValue("@KVIT_FILENAME", name)
+            cmd.Parameters.AddWithValue("@KVIT_FILE", body)
+            cmd.ExecuteNonQuery()
+        End Using
+        Dim outDir = Path.Combine(Path.GetTempPath(), "kvit_" & Guid.NewGuid().ToString("N"))
+        Dim protocols = Path.Combine(Path.GetTempPath(), "prot_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(protocols)
+        Dim main = MainWindow()
+        Dim keptProtocols = Common.gPathProtokol
+        Common.gPathProtokol = protocols
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmGTD_KVIT_UNLOAD)(
+                Sub(f)
+                    f.btnFiltr.PerformClick()
+                    f.tbPathToKVIT.Text = outDir
+                    f.gridES.ChooseAllRows(True)
+                    f.btnRun.PerformClick()
+                End Sub)
+                answers.Yes = True
+                Run(main, "MnuGTD_KVIT_UNLOAD_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Выгрузка квитанций успешно выполнена."))
+            End Using
+            Assert.Equal(body, File.ReadAllBytes(Path.Combine(outDir, name)))
+            Dim protocol = Directory.GetFiles(protocols).Single()
+            Assert.Contains(name, File.ReadAllText(protocol, Text.Encoding.Default))
+        Finally
+            CloseMainWindow()
+            Common.gPathProtokol = keptProtocols
+        End Try
+    End Sub
+
+
+    ' 14.13 211-П: Журнал регистрации архивных файлов lists the archives, and one is deleted with its queries' link.
+    <Fact>
+    Public Sub FnsArchiveJournal_ListsAndDeletes()
+        ReadBCCASSET()
+        Dim arj = "AFN_" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim id = Insert(db.ConnectionString(), "PR211_ARJ_INSERT", "@ARJ_ID", "@ARJ_FILENAME", arj, "@ARJ_PATH", Path.GetTempPath(),
+                        "@ARJ_D_CREATE", Date.Today, "@FIO", "Иванов И.И.")
+        Dim listed As New List(Of String)
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().Answer(Of Frm211PR_ARJ_JOURNAL)(
+            Sub(f)
+                For Each r As DataGridViewRow In f.gridDoc.Rows
+                    listed.Add(CStr(r.Cells("ARJ_FILENAME").FormattedValue))
+                Next
+                f.gridDoc.CurrentCell = f.gridDoc.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells("ARJ_ID").Value) = id).Cells("ARJ_FILENAME")
+                f.btnDel.PerformClick()
+            End Sub)
+            answers.Yes = True
+            Try
+                Run(main, "mnu211Pr_ARJ_JOURNAL_Click")
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("Ошибка"))
+        End Using
+        Assert.Contains(arj, listed)
+        Assert.DoesNotContain(Rows(db.ConnectionString(), "PR211_ARJ_SELECT").Rows.Cast(Of DataRow), Function(r) CInt(r("ARJ_ID")) = id)
+    End Sub
+
 End Class
