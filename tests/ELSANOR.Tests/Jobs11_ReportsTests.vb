@@ -1,0 +1,102 @@
+' Group 11, reports: the selection form the menu opens, its print handler and the FrmReportViewer.Print_
+' routine it calls, against the database stand-in; checked on what reaches the shared report viewer.
+Imports System.Data.SqlClient
+Imports System.Reflection
+
+<Collection("Database")>
+Public Class Jobs11_ReportsTests
+    Private ReadOnly db As DatabaseFixture
+
+    Public Sub New(db As DatabaseFixture)
+        Me.db = db
+    End Sub
+
+    ' A row saved as the program's edit forms save it; the key comes back in the OUTPUT parameter.
+    Private Function Insert(procedure As String, key As String, ParamArray values As Object()) As Integer
+        Using con As New SqlConnection(db.ConnectionString())
+            con.Open()
+            Dim cmd As New SqlCommand(procedure, con) With {.CommandType = CommandType.StoredProcedure}
+            cmd.Parameters.AddWithValue("@BANK_ID", 1)
+            For i As Integer = 0 To values.Length - 1 Step 2
+                cmd.Parameters.AddWithValue(CStr(values(i)), values(i + 1))
+            Next
+            cmd.Parameters.Add(key, SqlDbType.Int).Direction = ParameterDirection.Output
+            cmd.ExecuteNonQuery()
+            Return CInt(cmd.Parameters(key).Value)
+        End Using
+    End Function
+
+    ' What the report viewer (the form's shared viewer) shows after the form's handler ran.
+    Private Shared Function Shown() As String
+        Dim viewer = DirectCast(GetType(FrmReportViewer).GetField("Viewer", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), Control)
+        Return viewer.Controls(0).Text
+    End Function
+
+    ' Opens the selection form as the menu does (shown, so its Load fills the lists), lets the test set
+    ' its fields, then runs its print handler; any message box is closed, the asserts tell.
+    Private Shared Function Run(form As Form, prepare As System.Action, handler As String) As String
+        FFrmMain = New FrmMainNew()
+        FFrmMain.FFrmDebug = New FrmDebug()
+        Try
+            Using closer As New Timer With {.Interval = 1000}
+                AddHandler closer.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(f) f IsNot form AndAlso Not TypeOf f Is FrmReportViewer AndAlso f IsNot FFrmMain).ToList().ForEach(Sub(f) f.Close())
+                closer.Start()
+                form.Show()
+                prepare()
+                form.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {form, EventArgs.Empty})
+                Return Shown()
+            End Using
+        Finally
+            For Each f In Application.OpenForms.Cast(Of Form).ToList()
+                If TypeOf f Is FrmReportViewer Then f.Dispose()
+            Next
+            form.Dispose()
+            FFrmMain.Dispose()
+            FFrmMain = Nothing
+        End Try
+    End Function
+
+    Private Shared Function Field(Of T)(form As Form, name As String) As T
+        Return DirectCast(form.GetType().GetField("_" & name, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.IgnoreCase).GetValue(form), T)
+    End Function
+
+    ' 11.16 List of clients: the checked clients are saved as the selection and listed in the report.
+    <Fact>
+    Public Sub ListOfClients_ShowsTheClientsInTheReport()
+        Insert("RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Отчётный»", "@NAMER_FOR_LIST", "ООО «Отчётный»", "@INN", "7701000016")
+        Dim form As New FrmOTCHET_RESIDENTS()
+        Dim text = Run(form, Sub()
+                      Dim list = Field(Of CheckedListBox)(form, "chkListResidents")
+                      For i = 0 To list.Items.Count - 1
+                          list.SetItemChecked(i, True)
+                      Next
+                  End Sub, "btnPrint_Click")
+        Assert.Contains("RESIDENTS_SELECT_OTCHET", text)
+        Assert.Contains("7701000016", text)
+    End Sub
+
+    ' 11.29 Declarations registered by customs: the DT of the bank reach the report.
+    <Fact>
+    Public Sub DeclarationsByCustoms_ShowsTheDeclarations()
+        Insert("GTD_INSERT", "@PS_ID", "@GTD_ID", 1, "@ND", "10702010/010120/0000001", "@G442", "КОНТРАКТ-1")
+        Dim form As New FrmGTD_OTCHET()
+        Dim text = Run(form, Sub()
+                  End Sub, "btnPrint_Click")
+        Assert.Contains("10702010/010120/0000001", text)
+    End Sub
+
+    ' 11.28 Work statistics of the currency-control department: the period the user gave reaches the
+    ' procedure and the report is shown.
+    <Fact>
+    Public Sub WorkStatistics_ShowsTheReportForThePeriod()
+        Dim form As New FrmSTAT_OVK()
+        Dim text = Run(form, Sub()
+                      Field(Of TextBox)(form, "tbBEG").Text = "01.01.2024"
+                      Field(Of TextBox)(form, "tbEND").Text = "31.01.2024"
+                  End Sub, "btnPrint_Click")
+        Assert.Equal(#1/1/2024#, FrmSTAT_OVK.DBEG)
+        Assert.Equal(#1/31/2024#, FrmSTAT_OVK.DEND)
+        Assert.Contains("STAT_OVK", text)
+    End Sub
+
+End Class
