@@ -1,6 +1,7 @@
 ' Group 11, reports: the selection form the menu opens, its print handler and the FrmReportViewer.Print_
 ' routine it calls, against the database stand-in; checked on what reaches the shared report viewer.
 Imports System.Data.SqlClient
+Imports System.IO
 Imports System.Reflection
 
 <Collection("Database")>
@@ -29,7 +30,7 @@ Public Class Jobs11_ReportsTests
     ' What the report viewer (the form's shared viewer) shows after the form's handler ran.
     Private Shared Function Shown() As String
         Dim viewer = DirectCast(GetType(FrmReportViewer).GetField("Viewer", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), Control)
-        Return viewer.Controls(0).Text
+        Return If(viewer.Controls.Count = 0, "", viewer.Controls(0).Text)
     End Function
 
     ' Opens the selection form as the menu does (shown, so its Load fills the lists), lets the test set
@@ -39,7 +40,10 @@ Public Class Jobs11_ReportsTests
         FFrmMain.FFrmDebug = New FrmDebug()
         Try
             Using closer As New Timer With {.Interval = 1000}
-                AddHandler closer.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(f) f IsNot form AndAlso Not TypeOf f Is FrmReportViewer AndAlso f IsNot FFrmMain).ToList().ForEach(Sub(f) f.Close())
+                AddHandler closer.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(f) f IsNot form AndAlso Not TypeOf f Is FrmReportViewer AndAlso f IsNot FFrmMain).ToList().ForEach(Sub(f)
+                                                                                                                                                                                   Console.WriteLine("DIALOG: " & f.Text & " " & CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(f)))
+                                                                                                                                                                                   f.Close()
+                                                                                                                                                                               End Sub)
                 closer.Start()
                 form.Show()
                 prepare()
@@ -97,6 +101,44 @@ Public Class Jobs11_ReportsTests
         Assert.Equal(#1/1/2024#, FrmSTAT_OVK.DBEG)
         Assert.Equal(#1/31/2024#, FrmSTAT_OVK.DEND)
         Assert.Contains("STAT_OVK", text)
+    End Sub
+
+    ' 11.17 List of counterparties: the foreign partners of the checked clients reach the report.
+    <Fact>
+    Public Sub ListOfCounterparties_ShowsThePartnersInTheReport()
+        Dim client = Insert("RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Импортёр»", "@NAMER_FOR_LIST", "ООО «Импортёр»")
+        Insert("IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", client, "@NAMEP", "Foreign Supplier GmbH")
+        Dim form As New FrmOTCHET_IN_PARTNER()
+        Dim text = Run(form, Sub()
+                                 Dim list = Field(Of CheckedListBox)(form, "chkListResidents")
+                                 For i = 0 To list.Items.Count - 1
+                                     list.SetItemChecked(i, True)
+                                 Next
+                             End Sub, "btnPrint_Click")
+        Assert.Contains("IN_PART_SELECT_ALL", text)
+        Assert.Contains("Foreign Supplier GmbH", text)
+    End Sub
+
+    ' 11.38 Additional: list of UK to Excel (opened UK): the workbook is built and shown, which the
+    ' Office stand-in writes to a new workbook file in the temp folder.
+    <Fact>
+    Public Sub ListOfUKToExcel_WritesTheWorkbook()
+        Insert("RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Контрагент»", "@NAMER_FOR_LIST", "ООО «Контрагент»")
+        Insert("VID_KONTR_INSERT", "@KOD", "@TYPE", 0, "@NAMEVID", "Контракт")
+        Dim before = Directory.GetFiles(Path.GetTempPath(), "Книга*.xlsx").ToList()
+        Dim form As New FrmOTCHET_PS_EXCEL()
+        Run(form, Sub()
+                      Field(Of RadioButton)(form, "rbPS_Open").Checked = True
+                  End Sub, "btnOpenInExcel_Click")
+        Dim written = Directory.GetFiles(Path.GetTempPath(), "Книга*.xlsx").Except(before).Single()
+        Try
+            Using book As New ClosedXML.Excel.XLWorkbook(written)
+                Dim cells = String.Join("|", book.Worksheet(1).CellsUsed().Select(Function(c) c.GetString()))
+                Assert.Contains("*Заполняется в случае", cells)
+            End Using
+        Finally
+            File.Delete(written)
+        End Try
     End Sub
 
 End Class
