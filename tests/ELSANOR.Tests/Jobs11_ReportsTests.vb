@@ -141,4 +141,102 @@ Public Class Jobs11_ReportsTests
         End Try
     End Sub
 
+    ' 11.23 List of confirming documents (Crystal): the PD of the bank reach the report.
+    <Fact>
+    Public Sub ListOfConfirmingDocuments_ShowsThePD()
+        Dim client = Insert("RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Поставщик»", "@NAMER_FOR_LIST", "ООО «Поставщик»")
+        Insert("SPR_CONFIRM_INSERT", "@RC", "@RESIDENT_ID", client, "@N_GTD", "10702030/020224/0000777", "@KODD", "01_3")
+        Dim form As New FrmOTCHET_CONFIRM_DOC()
+        Dim text = Run(form, Sub()
+                             End Sub, "btnPrint_Click")
+        Assert.Contains("SPR_CONFIRM_SELECT_PD_OTCHET", text)
+        Assert.Contains("10702030/020224/0000777", text)
+    End Sub
+
+    ' 11.18 List of registered contracts: the report is given the selection and the totals.
+    <Fact>
+    Public Sub ListOfUK_ShowsTheReport()
+        Insert("RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «УК»", "@NAMER_FOR_LIST", "ООО «УК»")
+        Insert("VID_KONTR_INSERT", "@KOD", "@TYPE", 0, "@NAMEVID", "Контракт")
+        Dim form As New FrmOTCHET_PS()
+        Dim text = Run(form, Sub()
+                             End Sub, "btnPrint_Click")
+        Assert.Contains("OTCHET_PS", text)
+    End Sub
+
+    ' 11.31 Violations of currency legislation.
+    <Fact>
+    Public Sub Violations_ShowsTheReport()
+        Insert("RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Нарушитель»", "@NAMER_FOR_LIST", "ООО «Нарушитель»")
+        Dim form As New FrmOTCHET_VIOLATIONS()
+        Dim text = Run(form, Sub()
+                             End Sub, "btnPrint_Click")
+        Assert.Contains("OTCHET_VIOLATIONS", text)
+    End Sub
+
+    ' Clients and contract kinds the selection forms list on Load.
+    Private Sub SeedClient(name As String)
+        Insert("RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name)
+        Insert("VID_KONTR_INSERT", "@KOD", "@TYPE", 0, "@NAMEVID", "Контракт")
+    End Sub
+
+    ' 11.32 Settlement saldo by registered contracts.
+    <Fact>
+    Public Sub SaldoByUK_ShowsTheReport()
+        SeedClient("ООО «Сальдо»")
+        Dim form As New FrmPS_SALDO()
+        Dim text = Run(form, Sub()
+                                 Dim list = Field(Of CheckedListBox)(form, "chkListResidents")
+                                 For i = 0 To list.Items.Count - 1
+                                     list.SetItemChecked(i, True)
+                                 Next
+                             End Sub, "btnPrint_Click")
+        Assert.Contains("PS_LIST_SALDO", text)
+    End Sub
+
+    ' 11.34 Principal debt by registered credit agreements.
+    <Fact>
+    Public Sub DebtByUK_ShowsTheReport()
+        SeedClient("ООО «Заёмщик»")
+        Dim form As New FrmPS_ZADOL()
+        Dim text = Run(form, Sub()
+                             End Sub, "btnPrint_Click")
+        Assert.Contains("PS_LIST_ZADOL", text)
+    End Sub
+
+    ' 11.22 List of SPD.
+    <Fact>
+    Public Sub ListOfSPD_ShowsTheReport()
+        SeedClient("ООО «Справка»")
+        Dim form As New FrmOTCHET_SPR_CONFIRM()
+        Dim text = Run(form, Sub()
+                             End Sub, "btnPrint_Click")
+        Assert.Contains("SPR_CONFIRM", text)
+    End Sub
+
+    ' 11.25 Declarations entered more than once.
+    <Fact>
+    Public Sub DoubleDT_ShowsTheReport()
+        SeedClient("ООО «Декларант»")
+        Dim form As New FrmSPR_CONFIRM_DOUBLE_GTD()
+        Dim text = Run(form, Sub()
+                             End Sub, "btnPrint_Click")
+        Assert.Contains("SPR_CONFIRM_SELECT_DOUBLE_GTD", text)
+    End Sub
+
+    ' 11.27 UK whose PD sum exceeds the contract sum, to Excel: the rows are written to the workbook.
+    <Fact>
+    Public Sub PDSumAboveContract_WritesTheWorkbook()
+        SeedClient("ООО «Превышение»")
+        Dim root = Path.GetTempPath()
+        Dim before = Directory.GetFiles(root, "Превышение суммы.*", SearchOption.AllDirectories).ToList()
+        Dim form As New FrmPS_CHECK_SUMK()
+        Run(form, Sub()
+                  End Sub, "btnExcel_Click")
+        Dim written = Directory.GetFiles(root, "Превышение суммы.*", SearchOption.AllDirectories).Except(before).Single()
+        Using book As New ClosedXML.Excel.XLWorkbook(written)
+            Assert.True(book.Worksheet(1).RowsUsed().Count() >= 1)
+        End Using
+    End Sub
+
 End Class
