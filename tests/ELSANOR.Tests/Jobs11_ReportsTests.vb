@@ -239,4 +239,15 @@ Public Class Jobs11_ReportsTests
         End Using
     End Sub
 
+    ' 11.26 Registered credit agreements with initial-debt date later than allowed.
+    <Fact>
+    Public Sub InitialDebtDate_ShowsTheReport()
+        SeedClient("ООО «Кредит»")
+        Dim menu As New ToolStripMenuItem("Список учтённых договоров") With {.Name = "mnuUK_CHECK_F2_R62_G3_DATE"}
+        Dim form As New FrmOTCHET_RESIDENTS_SELECT(menu)
+        Dim text = Run(form, Sub()
+                             End Sub, "btnPrint_Click")
+        Assert.Contains("PS_CHECK_F2_R62_G3_DATE", text)
+    End Sub
+
 End Class
