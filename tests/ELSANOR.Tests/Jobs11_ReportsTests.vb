@@ -250,4 +250,13 @@ Public Class Jobs11_ReportsTests
         Assert.Contains("PS_CHECK_F2_R62_G3_DATE", text)
     End Sub
 
+    ' 11.13 Details of 0409402: the drill-down for the chosen bank and month reaches the viewer.
+    <Fact>
+    Public Sub Details402_ShowsTheReport()
+        Dim form As New Frm402DetailsCalc()
+        Dim text = Run(form, Sub()
+                             End Sub, "btnRun_Click")
+        Assert.Contains("F402_DETAILS_CALC", text)
+    End Sub
+
 End Class
