@@ -259,4 +259,18 @@ Public Class Jobs11_ReportsTests
         Assert.Contains("F402_DETAILS_CALC", text)
     End Sub
 
+    ' 11.36 Main information on a chosen UK: the chosen client's contract reaches the UK report.
+    <Fact>
+    Public Sub UKReport_ShowsTheChosenUK()
+        Dim client = Insert("RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Экспортёр УК»", "@NAMER_FOR_LIST", "ООО «Экспортёр УК»")
+        Insert("PS_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", "24010077/1481/0000/1/1", "@N_KONTR", "EXP-77")
+        Dim form As New FrmPS_REPORT()
+        Dim text = Run(form, Sub()
+                                 Dim residents = Field(Of ComboBox)(form, "cmbResidents")
+                                 residents.SelectedIndex = residents.FindStringExact("ООО «Экспортёр УК»")
+                             End Sub, "BtnRun_Click")
+        Assert.Contains("24010077/1481/0000/1/1", text)
+        Assert.Contains("EXP-77", text)
+    End Sub
+
 End Class
