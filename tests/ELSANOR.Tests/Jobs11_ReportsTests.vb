@@ -273,4 +273,16 @@ Public Class Jobs11_ReportsTests
         Assert.Contains("EXP-77", text)
     End Sub
 
+    ' 11.30 Electronic messages with DT received from FTS: the bank's DT fill the list.
+    <Fact>
+    Public Sub DTFromFTS_ListsTheDeclarations()
+        Insert("RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «ФТС»", "@NAMER_FOR_LIST", "ООО «ФТС»")
+        Insert("GTD_INSERT", "@PS_ID", "@GTD_ID", 2, "@ND", "10702010/050524/0000555")
+        Dim form As New FrmDT_LOAD_REPORT()
+        Run(form, Sub()
+                  End Sub, "btnPrint_Click")
+        Dim rows = DirectCast(ListBindingHelper.GetList(Field(Of DataGridView)(form, "gridDT").DataSource), IList)
+        Assert.Contains("10702010/050524/0000555", rows.Cast(Of DataRowView).Select(Function(r) r("ND").ToString()))
+    End Sub
+
 End Class
