@@ -47,7 +47,12 @@ Public Class Jobs11_ReportsTests
                 closer.Start()
                 form.Show()
                 prepare()
-                form.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {form, EventArgs.Empty})
+                ' A form that inherits its selection form runs the handler of the base class.
+                Dim type = form.GetType()
+                Do While type.GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance) Is Nothing
+                    type = type.BaseType
+                Loop
+                type.GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {form, EventArgs.Empty})
                 Return Shown()
             End Using
         Finally
@@ -283,6 +288,27 @@ Public Class Jobs11_ReportsTests
                   End Sub, "btnPrint_Click")
         Dim rows = DirectCast(ListBindingHelper.GetList(Field(Of DataGridView)(form, "gridDT").DataSource), IList)
         Assert.Contains("10702010/050524/0000555", rows.Cast(Of DataRowView).Select(Function(r) r("ND").ToString()))
+    End Sub
+
+    ' 11.19 List of payments: the client's payments reach the report.
+    <Fact>
+    Public Sub ListOfPayments_ShowsThePayments()
+        Dim client = Insert("RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Плательщик»", "@NAMER_FOR_LIST", "ООО «Плательщик»")
+        Insert("OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@N_PLAT", "ПП-9911", "@N_REFER", "REF-9911")
+        Dim form As New FrmOTCHET_OPLATA()
+        Dim text = Run(form, Sub()
+                             End Sub, "btnPrint_Click")
+        Assert.Contains("REF-9911", text)
+    End Sub
+
+    ' 11.20 List of payments (additional form): the report is given the payments with the user's sort.
+    <Fact>
+    Public Sub ListOfPaymentsAdditional_ShowsTheReport()
+        Insert("RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Плательщик 2»", "@NAMER_FOR_LIST", "ООО «Плательщик 2»")
+        Dim form As New FrmOTСHET_OPLATA_2()
+        Dim text = Run(form, Sub()
+                             End Sub, "btnPrint_Click")
+        Assert.Contains("OTCHET_OPLATA_2", text)
     End Sub
 
 End Class
