@@ -311,4 +311,28 @@ Public Class Jobs11_ReportsTests
         Assert.Contains("OTCHET_OPLATA_2", text)
     End Sub
 
+    ' 11.33 Settlement saldo by contracts, for all the client's contracts.
+    <Fact>
+    Public Sub SaldoByContracts_ShowsTheReport()
+        SeedClient("ООО «Договор»")
+        Insert("VID_KONTR_INSERT", "@KOD", "@TYPE", 4, "@NAMEVID", "Контракт без УК")
+        Dim form As New FrmDOGOVOR_SALDO()
+        Dim text = Run(form, Sub()
+                                 Field(Of CheckBox)(form, "chkAllDogovor").Checked = True
+                             End Sub, "btnPrint_Click")
+        Assert.Contains("DOGOVOR_LIST_SALDO", text)
+    End Sub
+
+    ' 11.35 Principal debt by credit agreements, for all the client's agreements.
+    <Fact>
+    Public Sub DebtByContracts_ShowsTheReport()
+        SeedClient("ООО «Заём»")
+        Insert("VID_KONTR_INSERT", "@KOD", "@TYPE", 2, "@NAMEVID", "Кредитный договор")
+        Dim form As New FrmDOGOVOR_ZADOL()
+        Dim text = Run(form, Sub()
+                                 Field(Of CheckBox)(form, "chkAllDogovor").Checked = True
+                             End Sub, "btnPrint_Click")
+        Assert.Contains("DOGOVOR_LIST_ZADOL", text)
+    End Sub
+
 End Class
