@@ -335,4 +335,19 @@ Public Class Jobs11_ReportsTests
         Assert.Contains("DOGOVOR_LIST_ZADOL", text)
     End Sub
 
+    ' 11.21 List of advance payments: the advance operation codes the user checks reach the report.
+    <Fact>
+    Public Sub AdvancePayments_ShowsTheReport()
+        SeedClient("ООО «Аванс»")
+        Insert("VIDOP_INSERT", "@RC", "@TYPE", 0, "@KOD", "11100", "@NAMEOP_INS", "Авансовый платёж")
+        Dim form As New FrmOTCHET_OPLATA_ADVANCE()
+        Dim text = Run(form, Sub()
+                                 Dim codes = Field(Of CheckedListBox)(form, "ChkLstBoxKODOP")
+                                 For i = 0 To codes.Items.Count - 1
+                                     codes.SetItemChecked(i, True)
+                                 Next
+                             End Sub, "btnPrint_Click")
+        Assert.Contains("OTCHET_OPLATA_ADVANCE", text)
+    End Sub
+
 End Class
