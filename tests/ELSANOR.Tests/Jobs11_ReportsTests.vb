@@ -135,15 +135,15 @@ Public Class Jobs11_ReportsTests
         Run(form, Sub()
                       Field(Of RadioButton)(form, "rbPS_Open").Checked = True
                   End Sub, "btnOpenInExcel_Click")
-        Dim written = Directory.GetFiles(Path.GetTempPath(), "Книга*.xlsx").Except(before).Single()
-        Try
-            Using book As New ClosedXML.Excel.XLWorkbook(written)
-                Dim cells = String.Join("|", book.Worksheet(1).CellsUsed().Select(Function(c) c.GetString()))
-                Assert.Contains("*Заполняется в случае", cells)
-            End Using
-        Finally
-            File.Delete(written)
-        End Try
+        ' Other tests may show workbooks meanwhile: the one of this report carries its footnote.
+        Dim written = Directory.GetFiles(Path.GetTempPath(), "Книга*.xlsx").Except(before).Where(
+            Function(f)
+                Using book As New ClosedXML.Excel.XLWorkbook(f)
+                    Return book.Worksheet(1).CellsUsed().Any(Function(c) c.GetString().StartsWith("*Заполняется в случае"))
+                End Using
+            End Function).ToList()
+        Assert.Single(written)
+        File.Delete(written(0))
     End Sub
 
     ' 11.23 List of confirming documents (Crystal): the PD of the bank reach the report.
