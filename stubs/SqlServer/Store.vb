@@ -213,10 +213,13 @@ Public Class SqlStore
 
     ''' <summary>The row of the passed key; without a known key, the row of every passed *_ID.</summary>
     Private Shared Function IsKeyRow(r As Dictionary(Of String, Object), passed As Dictionary(Of String, Object), key As String) As Boolean
-        If key IsNot Nothing AndAlso passed.ContainsKey(key) Then Return Normal(Cell(r, key)) = Normal(passed(key))
+        ' A key passed as NULL (delete by the journal's filter): the other keys filter, a NULL one skipping its condition.
+        Dim byFilter = key IsNot Nothing AndAlso passed.ContainsKey(key) AndAlso TypeOf passed(key) Is DBNull
+        If key IsNot Nothing AndAlso passed.ContainsKey(key) AndAlso Not byFilter Then Return Normal(Cell(r, key)) = Normal(passed(key))
         Dim any = False
         For Each kv In passed
             If Not kv.Key.EndsWith("_ID", StringComparison.OrdinalIgnoreCase) OrElse Not r.ContainsKey(kv.Key) Then Continue For
+            If byFilter AndAlso TypeOf kv.Value Is DBNull Then Continue For
             If Normal(r(kv.Key)) <> Normal(kv.Value) Then Return False
             any = True
         Next

@@ -47,4 +47,163 @@ Public Class Jobs12_ToDoTests
         End Using
     End Sub
 
+    ' 12.5 Контроль по 12-МР → Список Клиентов под особым контролем: the ticked clients are saved as the report's
+    ' selection and the report is handed to the viewer.
+    <Fact>
+    Public Sub Residents12MR_SavesTheSelectionAndShowsTheReport()
+        Dim resident = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Мониторинг»", "@NAMER_FOR_LIST", "ООО «Мониторинг»")
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().Answer(Of FrmRESIDENTS_12MR)(
+            Sub(f)
+                Dim i = f.chkListResidents.Items.Cast(Of Object)().ToList().FindIndex(Function(x) x.ToString().Contains("ООО «Мониторинг»"))
+                f.chkListResidents.SetItemChecked(i, True)
+                f.rbtnPrintWindow.Checked = True
+                f.btnPrint.PerformClick()
+            End Sub)
+            Try
+                Run(main, "mnuCheckResidents12MR_Click")
+            Finally
+                For Each f In Application.OpenForms.OfType(Of FrmReportViewer)().ToList()
+                    f.Dispose()
+                Next
+                CloseMainWindow()
+            End Try
+            Assert.Empty(answers.Texts)
+        End Using
+        Dim saved = Rows(db.ConnectionString(), "TUNER_REPORTS_SELECT", "@UID", BCCAS.Current.User.UID, "@REPORT_NAME", "RESIDENTS_12MR_FULL")
+        Assert.Contains(saved.Rows.Cast(Of DataRow)(), Function(r) CInt(r("RESIDENT_ID")) = resident)
+        Dim viewer = GetType(FrmReportViewer).GetField("Viewer", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+        Assert.IsType(Of OTCHET_RESIDENTS_12MR)(CType(viewer, CrystalDecisions.Windows.Forms.CrystalReportViewer).ReportSource)
+    End Sub
+
+    ' 12.23 Журнал формирования уведомлений: the journal lists the generated notices and «Удалить все» clears them.
+    <Fact>
+    Public Sub NoticeJournal_ListsAndDeletesAll()
+        Rows(db.ConnectionString(), "UVED_RUB_LOG_INSERT", "@RESIDENT_ID", 1, "@UVED_ID", 501, "@OPL_ID", 7, "@DATE_MAKE", Date.Today,
+             "@TYPE_DOING", 2, "@NAMER", "ООО «Журнал»", "@FILE_NAME", "uved.doc", "@UID_NAME", "user")
+        Dim listed = -1
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().Answer(Of FrmUVED_RUB_LOG)(
+            Sub(f)
+                listed = f.GridDoc.RowCount
+                f.BtnDelAll.PerformClick()
+            End Sub)
+            answers.Yes = True
+            Try
+                Run(main, "MnuUvedArrValRUBLOG_Click")
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.Contains(answers.Texts, Function(t) t.Contains("Вы действительно хотите удалить все строки"))
+        End Using
+        Assert.Equal(1, listed)
+        Assert.Equal(0, Rows(db.ConnectionString(), "UVED_RUB_LOG_SELECT").Rows.Count)
+    End Sub
+
+    ' 12.24 Настройка имени файла уведомления: the saved free text goes to the settings file.
+    <Fact>
+    Public Sub NoticeFileNameTuner_SavesToTheSettingsFile()
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().Answer(Of FrmTunerUVED_RUB)(
+            Sub(f)
+                f.tbINN.Text = "БЕЗ ИНН"
+                f.tbFreeText1.Text = " Уведомление "
+                f.btnSave.PerformClick()
+            End Sub)
+            Try
+                Run(main, "MnuTunerUved_RUB_Click")
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.True(answers.Texts.Any(Function(t) t.Contains("сохранена")), String.Join(" | ", answers.Texts))
+        End Using
+        Assert.Equal("Уведомление", GetPrivateIni(gAppName, "UVED_RUB_FREETEXT1", gBCCASSETFileName))
+    End Sub
+
+    ''' <summary>The viewer the report routines hand their report to (it shows the report's content as text).</summary>
+    Private Shared Function ShownReport() As CrystalDecisions.Windows.Forms.CrystalReportViewer
+        Return CType(GetType(FrmReportViewer).GetField("Viewer", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), CrystalDecisions.Windows.Forms.CrystalReportViewer)
+    End Function
+
+    Private Shared Sub CloseViewers()
+        For Each f In Application.OpenForms.OfType(Of FrmReportViewer)().ToList()
+            f.Dispose()
+        Next
+    End Sub
+
+    Private Shared Sub PickResident(combo As ComboBox, name As String)
+        combo.SelectedIndex = combo.Items.Cast(Of Object)().ToList().FindIndex(Function(x) x.ToString().Contains(name))
+    End Sub
+
+    ' 12.1 Информер валютного контроля: the informer lists the analysis' messages and enables export and going to the
+    ' document.
+    <Fact>
+    Public Sub Informer_ListsTheMessagesOfTheAnalysis()
+        Rows(db.ConnectionString(), "VK_INFORMER_INSERT", "@INF_ID", 1, "@RESIDENT_ID", 1, "@NAMER", "ООО «Информер»", "@MSG_TYPE", 3,
+             "@MSG_TYPE_NAME", "Ошибка", "@DESCRIPTION", "Не указан код вида операции", "@DOC_TYPE", "OPLATA")
+        Dim listed = -1, canExport = False
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().Answer(Of FrmVK_INFORMER)(
+            Sub(f)
+                listed = f.gridVK_INFORM.RowCount
+                canExport = f.btnOpenInExcel.Enabled
+            End Sub)
+            Try
+                Run(main, "mnuInfOpen_Click")
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.Empty(answers.Texts)
+        End Using
+        Assert.Equal(1, listed)
+        Assert.True(canExport)
+    End Sub
+
+    ' 12.6 Контроль по 12-МР → Список ДТ с завышенной стоимостью: the chosen client goes to the report shown.
+    <Fact>
+    Public Sub DT12MR_ShowsTheReportForTheChosenClient()
+        Dim resident = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Импорт»", "@NAMER_FOR_LIST", "ООО «Импорт»")
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().Answer(Of FrmDT_12MR)(
+            Sub(f)
+                PickResident(f.cmbResidents, "ООО «Импорт»")
+                f.RadioBtnView.Checked = True
+                f.btnPrint.PerformClick()
+            End Sub)
+            Try
+                Run(main, "mnuCheckDT12M_Click")
+            Finally
+                CloseViewers()
+                CloseMainWindow()
+            End Try
+            Assert.Empty(answers.Texts)
+        End Using
+        Assert.Equal(CStr(resident), FrmDT_12MR.RESIDENT_IDForRep)
+        Assert.IsType(Of OTCHET_DT_12MR)(ShownReport().ReportSource)
+    End Sub
+
+    ' 12.8 Список контрактов, рекомендуемых к постановке на учёт: the client's contracts are shown in the report.
+    <Fact>
+    Public Sub ContractsForRegistration_ShowsTheClientsContracts()
+        Dim resident = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Контракт»", "@NAMER_FOR_LIST", "ООО «Контракт»")
+        Insert(db.ConnectionString(), "DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", resident, "@N_KONTR", "К-2026/77")
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().Answer(Of FrmListDogovorForOpenPS)(
+            Sub(f)
+                PickResident(f.cmbResidents, "ООО «Контракт»")
+                f.RadioBtnPrintWindow.Checked = True
+                f.btnPrint.PerformClick()
+            End Sub)
+            Try
+                Run(main, "mnuListUKToOpen_Click")
+            Finally
+                CloseViewers()
+                CloseMainWindow()
+            End Try
+            Assert.Empty(answers.Texts)
+        End Using
+        Assert.IsType(Of LIST_DOGOVOR_FOR_OPEN_UK)(ShownReport().ReportSource)
+        Assert.Contains("К-2026/77", ShownReport().Controls(0).Text)
+    End Sub
+
 End Class
