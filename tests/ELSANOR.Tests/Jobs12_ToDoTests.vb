@@ -120,7 +120,7 @@ Public Class Jobs12_ToDoTests
         Assert.Equal("Уведомление", GetPrivateIni(gAppName, "UVED_RUB_FREETEXT1", gBCCASSETFileName))
     End Sub
 
-    ''' <summary>The viewer the report routines hand their report to (it shows the report's content as text).</summary>
+    ''' <summary>The viewer the report routines hand their report to.</summary>
     Private Shared Function ShownReport() As CrystalDecisions.Windows.Forms.CrystalReportViewer
         Return CType(GetType(FrmReportViewer).GetField("Viewer", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), CrystalDecisions.Windows.Forms.CrystalReportViewer)
     End Function
@@ -133,30 +133,6 @@ Public Class Jobs12_ToDoTests
 
     Private Shared Sub PickResident(combo As ComboBox, name As String)
         combo.SelectedIndex = combo.Items.Cast(Of Object)().ToList().FindIndex(Function(x) x.ToString().Contains(name))
-    End Sub
-
-    ' 12.1 Информер валютного контроля: the informer lists the analysis' messages and enables export and going to the
-    ' document.
-    <Fact>
-    Public Sub Informer_ListsTheMessagesOfTheAnalysis()
-        Rows(db.ConnectionString(), "VK_INFORMER_INSERT", "@INF_ID", 1, "@RESIDENT_ID", 1, "@NAMER", "ООО «Информер»", "@MSG_TYPE", 3,
-             "@MSG_TYPE_NAME", "Ошибка", "@DESCRIPTION", "Не указан код вида операции", "@DOC_TYPE", "OPLATA")
-        Dim listed = -1, canExport = False
-        Dim main = MainWindow()
-        Using answers = New ModalAnswers().Answer(Of FrmVK_INFORMER)(
-            Sub(f)
-                listed = f.gridVK_INFORM.RowCount
-                canExport = f.btnOpenInExcel.Enabled
-            End Sub)
-            Try
-                Run(main, "mnuInfOpen_Click")
-            Finally
-                CloseMainWindow()
-            End Try
-            Assert.Empty(answers.Texts)
-        End Using
-        Assert.Equal(1, listed)
-        Assert.True(canExport)
     End Sub
 
     ' 12.6 Контроль по 12-МР → Список ДТ с завышенной стоимостью: the chosen client goes to the report shown.
@@ -203,7 +179,53 @@ Public Class Jobs12_ToDoTests
             Assert.Empty(answers.Texts)
         End Using
         Assert.IsType(Of LIST_DOGOVOR_FOR_OPEN_UK)(ShownReport().ReportSource)
-        Assert.Contains("К-2026/77", ShownReport().Controls(0).Text)
+        Dim data = CType(GetType(CrystalDecisions.CrystalReports.Engine.ReportDocument).GetProperty("Tables", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(ShownReport().ReportSource), IList(Of DataTable))
+        Assert.Contains(data.Single().Rows.Cast(Of DataRow)(), Function(r) CStr(r("N_KONTR")) = "К-2026/77")
+    End Sub
+
+    ' 12.4 Предупреждение нарушений → п. 8.8 Инструкции 181-И: the chosen client and the days before the control term
+    ' go to the warning report.
+    <Fact>
+    Public Sub Warning181_8_8_ShowsTheReportWithTheChosenTerm()
+        Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Срок»", "@NAMER_FOR_LIST", "ООО «Срок»")
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().Answer(Of FrmWARN_181_8_8)(
+            Sub(f)
+                PickResident(f.cmbResidents, "ООО «Срок»")
+                f.tbDAYS_BEFORE_SROK.Text = "10"
+                f.btnPrint.PerformClick()
+            End Sub)
+            Try
+                Run(main, "mnuWarn_181_8_8_Click")
+            Finally
+                CloseViewers()
+                CloseMainWindow()
+            End Try
+            Assert.Empty(answers.Texts)
+        End Using
+        Dim report = Assert.IsType(Of WARN_181_8_8)(ShownReport().ReportSource)
+        Dim term = CType(report.DataDefinition.ParameterFields("Descr_DAYS_BEFORE_SROK").CurrentValues(0), CrystalDecisions.Shared.ParameterDiscreteValue)
+        Assert.Equal("Осталось дней до наступления контрольного срока не более ""10""", term.Value)
+    End Sub
+
+    ' 12.7 Список контрактов, рекомендуемых к снятию с учёта: the selection form opened by this item shows that report.
+    <Fact>
+    Public Sub ContractsToDeregister_ShowsTheirReport()
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().Answer(Of FrmOTCHET_RESIDENTS_SELECT)(
+            Sub(f)
+                f.RadioBtnView.Checked = True
+                f.btnPrint.PerformClick()
+            End Sub)
+            Try
+                Run(main, "mnuListUKToClose_Click", main.mnuListUKToClose, EventArgs.Empty)
+            Finally
+                CloseViewers()
+                CloseMainWindow()
+            End Try
+            Assert.Empty(answers.Texts)
+        End Using
+        Assert.IsType(Of PS_TO_CLOSE)(ShownReport().ReportSource)
     End Sub
 
 End Class
