@@ -228,4 +228,31 @@ Public Class Jobs12_ToDoTests
         Assert.IsType(Of PS_TO_CLOSE)(ShownReport().ReportSource)
     End Sub
 
+    ' 12.3 Предупреждение нарушений → Письма Банка России № 168-Т и № 014-12-1/4609: the chosen letter and the document
+    ' dates go to the warning report.
+    <Fact>
+    Public Sub Warning168T_ShowsTheReportForTheChosenLetter()
+        Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Письмо»", "@NAMER_FOR_LIST", "ООО «Письмо»")
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().Answer(Of FrmWARN_168T)(
+            Sub(f)
+                PickResident(f.cmbResidents, "ООО «Письмо»")
+                f.rbtn4609.Checked = True
+                f.tbD_DOC_C.Text = "01.12.2026"
+                f.tbD_DOC_PO.Text = "31.12.2026"
+                f.btnPrint.PerformClick()
+            End Sub)
+            Try
+                Run(main, "mnuWarn_168T_Click")
+            Finally
+                CloseViewers()
+                CloseMainWindow()
+            End Try
+            Assert.Empty(answers.Texts)
+        End Using
+        Dim report = Assert.IsType(Of WARN_168T)(ShownReport().ReportSource)
+        Assert.Equal(2, CType(report.DataDefinition.ParameterFields("FLAG_N").CurrentValues(0), CrystalDecisions.Shared.ParameterDiscreteValue).Value)
+        Assert.Equal("'Дата документа с 01.12.2026 по 31.12.2026'", report.DataDefinition.FormulaFields("Descr_Flags").Text)
+    End Sub
+
 End Class
