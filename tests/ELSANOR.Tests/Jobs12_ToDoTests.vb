@@ -68,7 +68,7 @@ Public Class Jobs12_ToDoTests
                 Next
                 CloseMainWindow()
             End Try
-            Assert.Empty(answers.Texts)
+            Assert.True(answers.Texts.Count = 0, String.Join(" | ", answers.Texts))
         End Using
         Dim saved = Rows(db.ConnectionString(), "TUNER_REPORTS_SELECT", "@UID", BCCAS.Current.User.UID, "@REPORT_NAME", "RESIDENTS_12MR_FULL")
         Assert.Contains(saved.Rows.Cast(Of DataRow)(), Function(r) CInt(r("RESIDENT_ID")) = resident)
@@ -152,7 +152,7 @@ Public Class Jobs12_ToDoTests
                 CloseViewers()
                 CloseMainWindow()
             End Try
-            Assert.Empty(answers.Texts)
+            Assert.True(answers.Texts.Count = 0, String.Join(" | ", answers.Texts))
         End Using
         Assert.Equal(CStr(resident), FrmDT_12MR.RESIDENT_IDForRep)
         Assert.IsType(Of OTCHET_DT_12MR)(ShownReport().ReportSource)
@@ -176,7 +176,7 @@ Public Class Jobs12_ToDoTests
                 CloseViewers()
                 CloseMainWindow()
             End Try
-            Assert.Empty(answers.Texts)
+            Assert.True(answers.Texts.Count = 0, String.Join(" | ", answers.Texts))
         End Using
         Assert.IsType(Of LIST_DOGOVOR_FOR_OPEN_UK)(ShownReport().ReportSource)
         Dim data = CType(GetType(CrystalDecisions.CrystalReports.Engine.ReportDocument).GetProperty("Tables", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(ShownReport().ReportSource), IList(Of DataTable))
@@ -201,7 +201,7 @@ Public Class Jobs12_ToDoTests
                 CloseViewers()
                 CloseMainWindow()
             End Try
-            Assert.Empty(answers.Texts)
+            Assert.True(answers.Texts.Count = 0, String.Join(" | ", answers.Texts))
         End Using
         Dim report = Assert.IsType(Of WARN_181_8_8)(ShownReport().ReportSource)
         Dim term = CType(report.DataDefinition.ParameterFields("Descr_DAYS_BEFORE_SROK").CurrentValues(0), CrystalDecisions.Shared.ParameterDiscreteValue)
@@ -223,7 +223,7 @@ Public Class Jobs12_ToDoTests
                 CloseViewers()
                 CloseMainWindow()
             End Try
-            Assert.Empty(answers.Texts)
+            Assert.True(answers.Texts.Count = 0, String.Join(" | ", answers.Texts))
         End Using
         Assert.IsType(Of PS_TO_CLOSE)(ShownReport().ReportSource)
     End Sub
@@ -248,7 +248,7 @@ Public Class Jobs12_ToDoTests
                 CloseViewers()
                 CloseMainWindow()
             End Try
-            Assert.Empty(answers.Texts)
+            Assert.True(answers.Texts.Count = 0, String.Join(" | ", answers.Texts))
         End Using
         Dim report = Assert.IsType(Of WARN_168T)(ShownReport().ReportSource)
         Assert.Equal(2, CType(report.DataDefinition.ParameterFields("FLAG_N").CurrentValues(0), CrystalDecisions.Shared.ParameterDiscreteValue).Value)
