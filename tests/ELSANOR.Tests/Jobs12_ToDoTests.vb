@@ -1,0 +1,258 @@
+' Group 12 of notes/jobs.md: the to-do list (Список дел), through the main window's own menu handlers and the forms
+' they open.
+Imports System.Data.SqlClient
+
+<Collection("Database")>
+Public Class Jobs12_ToDoTests
+    Private ReadOnly db As DatabaseFixture
+
+    Public Sub New(db As DatabaseFixture)
+        Me.db = db
+    End Sub
+
+    ' 12.10-12.22 Every letter/notification generator is behind the licence option UVED_RUB_VAL: with the licence
+    ' options empty each item stops at the program's own warning and opens no generator.
+    <Fact>
+    Public Sub LettersAndNotifications_WarnWithoutTheLicenceOption()
+        Dim items = {"MnuUvedArrValRUB_Click_1", "MnuUVED_ALLRUB_MAKE_Click", "MnuUved_VAL_Click", "MnuUVED_ALLVAL_MAKE_Click",
+                     "MnuLetter_Saldo_Click", "MnuLetter_EndPS_Click", "MnuLetter_All_EndPS_Click", "MnuUved_VIOLATIONS_Click",
+                     "MnuUved_NO_VIOLATIONS_Click", "MnuUved_DT_Click", "MnuUved_STAT_Click", "MnuUved_173_19_1_Click",
+                     "MnuUved_173_19_1_SROK_Click"}
+        Dim main = MainWindow()
+        Using answers As New ModalAnswers()
+            Try
+                For Each item In items
+                    Run(main, item)
+                Next
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.Equal(items.Length, answers.Texts.Count)
+            Assert.All(answers.Texts, Sub(t) Assert.Contains("Опция «Уведомления о зачислении рублей и валюты» недоступна", t))
+        End Using
+    End Sub
+
+    ' 12.25 321-П monitoring (and 12.26-12.30 inside its window) is behind the licence option V321_Verh.
+    <Fact>
+    Public Sub Monitoring321P_WarnsWithoutTheLicenceOption()
+        Dim main = MainWindow()
+        Using answers As New ModalAnswers()
+            Try
+                Run(main, "mnu321P_Click")
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.Equal(1, answers.Texts.Count)
+            Assert.Contains("Опция «Проверка по 321-П» недоступна", answers.Texts(0))
+        End Using
+    End Sub
+
+    ' 12.5 Контроль по 12-МР → Список Клиентов под особым контролем: the ticked clients are saved as the report's
+    ' selection and the report is handed to the viewer.
+    <Fact>
+    Public Sub Residents12MR_SavesTheSelectionAndShowsTheReport()
+        Dim resident = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Мониторинг»", "@NAMER_FOR_LIST", "ООО «Мониторинг»")
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().Answer(Of FrmRESIDENTS_12MR)(
+            Sub(f)
+                Dim i = f.chkListResidents.Items.Cast(Of Object)().ToList().FindIndex(Function(x) x.ToString().Contains("ООО «Мониторинг»"))
+                f.chkListResidents.SetItemChecked(i, True)
+                f.rbtnPrintWindow.Checked = True
+                f.btnPrint.PerformClick()
+            End Sub)
+            Try
+                Run(main, "mnuCheckResidents12MR_Click")
+            Finally
+                For Each f In Application.OpenForms.OfType(Of FrmReportViewer)().ToList()
+                    f.Dispose()
+                Next
+                CloseMainWindow()
+            End Try
+            Assert.True(answers.Texts.Count = 0, String.Join(" | ", answers.Texts))
+        End Using
+        Dim saved = Rows(db.ConnectionString(), "TUNER_REPORTS_SELECT", "@UID", BCCAS.Current.User.UID, "@REPORT_NAME", "RESIDENTS_12MR_FULL")
+        Assert.Contains(saved.Rows.Cast(Of DataRow)(), Function(r) CInt(r("RESIDENT_ID")) = resident)
+        Dim viewer = GetType(FrmReportViewer).GetField("Viewer", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+        Assert.IsType(Of OTCHET_RESIDENTS_12MR)(CType(viewer, CrystalDecisions.Windows.Forms.CrystalReportViewer).ReportSource)
+    End Sub
+
+    ' 12.23 Журнал формирования уведомлений: the journal lists the generated notices and «Удалить все» clears them.
+    <Fact>
+    Public Sub NoticeJournal_ListsAndDeletesAll()
+        Rows(db.ConnectionString(), "UVED_RUB_LOG_INSERT", "@RESIDENT_ID", 1, "@UVED_ID", 501, "@OPL_ID", 7, "@DATE_MAKE", Date.Today,
+             "@TYPE_DOING", 2, "@NAMER", "ООО «Журнал»", "@FILE_NAME", "uved.doc", "@UID_NAME", "user")
+        Dim listed = -1
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().Answer(Of FrmUVED_RUB_LOG)(
+            Sub(f)
+                listed = f.GridDoc.RowCount
+                f.BtnDelAll.PerformClick()
+            End Sub)
+            answers.Yes = True
+            Try
+                Run(main, "MnuUvedArrValRUBLOG_Click")
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.Contains(answers.Texts, Function(t) t.Contains("Вы действительно хотите удалить все строки"))
+        End Using
+        Assert.Equal(1, listed)
+        Assert.Equal(0, Rows(db.ConnectionString(), "UVED_RUB_LOG_SELECT").Rows.Count)
+    End Sub
+
+    ' 12.24 Настройка имени файла уведомления: the saved free text goes to the settings file.
+    <Fact>
+    Public Sub NoticeFileNameTuner_SavesToTheSettingsFile()
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().Answer(Of FrmTunerUVED_RUB)(
+            Sub(f)
+                f.tbINN.Text = "БЕЗ ИНН"
+                f.tbFreeText1.Text = " Уведомление "
+                f.btnSave.PerformClick()
+            End Sub)
+            Try
+                Run(main, "MnuTunerUved_RUB_Click")
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.True(answers.Texts.Any(Function(t) t.Contains("сохранена")), String.Join(" | ", answers.Texts))
+        End Using
+        Assert.Equal("Уведомление", GetPrivateIni(gAppName, "UVED_RUB_FREETEXT1", gBCCASSETFileName))
+    End Sub
+
+    ''' <summary>The viewer the report routines hand their report to.</summary>
+    Private Shared Function ShownReport() As CrystalDecisions.Windows.Forms.CrystalReportViewer
+        Return CType(GetType(FrmReportViewer).GetField("Viewer", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), CrystalDecisions.Windows.Forms.CrystalReportViewer)
+    End Function
+
+    Private Shared Sub CloseViewers()
+        For Each f In Application.OpenForms.OfType(Of FrmReportViewer)().ToList()
+            f.Dispose()
+        Next
+    End Sub
+
+    Private Shared Sub PickResident(combo As ComboBox, name As String)
+        combo.SelectedIndex = combo.Items.Cast(Of Object)().ToList().FindIndex(Function(x) x.ToString().Contains(name))
+    End Sub
+
+    ' 12.6 Контроль по 12-МР → Список ДТ с завышенной стоимостью: the chosen client goes to the report shown.
+    <Fact>
+    Public Sub DT12MR_ShowsTheReportForTheChosenClient()
+        Dim resident = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Импорт»", "@NAMER_FOR_LIST", "ООО «Импорт»")
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().Answer(Of FrmDT_12MR)(
+            Sub(f)
+                PickResident(f.cmbResidents, "ООО «Импорт»")
+                f.RadioBtnView.Checked = True
+                f.btnPrint.PerformClick()
+            End Sub)
+            Try
+                Run(main, "mnuCheckDT12M_Click")
+            Finally
+                CloseViewers()
+                CloseMainWindow()
+            End Try
+            Assert.True(answers.Texts.Count = 0, String.Join(" | ", answers.Texts))
+        End Using
+        Assert.Equal(CStr(resident), FrmDT_12MR.RESIDENT_IDForRep)
+        Assert.IsType(Of OTCHET_DT_12MR)(ShownReport().ReportSource)
+    End Sub
+
+    ' 12.8 Список контрактов, рекомендуемых к постановке на учёт: the client's contracts are shown in the report.
+    <Fact>
+    Public Sub ContractsForRegistration_ShowsTheClientsContracts()
+        Dim resident = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Контракт»", "@NAMER_FOR_LIST", "ООО «Контракт»")
+        Insert(db.ConnectionString(), "DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", resident, "@N_KONTR", "К-2026/77")
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().Answer(Of FrmListDogovorForOpenPS)(
+            Sub(f)
+                PickResident(f.cmbResidents, "ООО «Контракт»")
+                f.RadioBtnPrintWindow.Checked = True
+                f.btnPrint.PerformClick()
+            End Sub)
+            Try
+                Run(main, "mnuListUKToOpen_Click")
+            Finally
+                CloseViewers()
+                CloseMainWindow()
+            End Try
+            Assert.True(answers.Texts.Count = 0, String.Join(" | ", answers.Texts))
+        End Using
+        Assert.IsType(Of LIST_DOGOVOR_FOR_OPEN_UK)(ShownReport().ReportSource)
+        Dim data = CType(GetType(CrystalDecisions.CrystalReports.Engine.ReportDocument).GetProperty("Tables", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(ShownReport().ReportSource), IList(Of DataTable))
+        Assert.Contains(data.Single().Rows.Cast(Of DataRow)(), Function(r) CStr(r("N_KONTR")) = "К-2026/77")
+    End Sub
+
+    ' 12.4 Предупреждение нарушений → п. 8.8 Инструкции 181-И: the chosen client and the days before the control term
+    ' go to the warning report.
+    <Fact>
+    Public Sub Warning181_8_8_ShowsTheReportWithTheChosenTerm()
+        Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Срок»", "@NAMER_FOR_LIST", "ООО «Срок»")
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().Answer(Of FrmWARN_181_8_8)(
+            Sub(f)
+                PickResident(f.cmbResidents, "ООО «Срок»")
+                f.tbDAYS_BEFORE_SROK.Text = "10"
+                f.btnPrint.PerformClick()
+            End Sub)
+            Try
+                Run(main, "mnuWarn_181_8_8_Click")
+            Finally
+                CloseViewers()
+                CloseMainWindow()
+            End Try
+            Assert.True(answers.Texts.Count = 0, String.Join(" | ", answers.Texts))
+        End Using
+        Dim report = Assert.IsType(Of WARN_181_8_8)(ShownReport().ReportSource)
+        Dim term = CType(report.DataDefinition.ParameterFields("Descr_DAYS_BEFORE_SROK").CurrentValues(0), CrystalDecisions.Shared.ParameterDiscreteValue)
+        Assert.Equal("Осталось дней до наступления контрольного срока не более ""10""", term.Value)
+    End Sub
+
+    ' 12.7 Список контрактов, рекомендуемых к снятию с учёта: the selection form opened by this item shows that report.
+    <Fact>
+    Public Sub ContractsToDeregister_ShowsTheirReport()
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().Answer(Of FrmOTCHET_RESIDENTS_SELECT)(
+            Sub(f)
+                f.RadioBtnView.Checked = True
+                f.btnPrint.PerformClick()
+            End Sub)
+            Try
+                Run(main, "mnuListUKToClose_Click", main.mnuListUKToClose, EventArgs.Empty)
+            Finally
+                CloseViewers()
+                CloseMainWindow()
+            End Try
+            Assert.True(answers.Texts.Count = 0, String.Join(" | ", answers.Texts))
+        End Using
+        Assert.IsType(Of PS_TO_CLOSE)(ShownReport().ReportSource)
+    End Sub
+
+    ' 12.3 Предупреждение нарушений → Письма Банка России № 168-Т и № 014-12-1/4609: the chosen letter and the document
+    ' dates go to the warning report.
+    <Fact>
+    Public Sub Warning168T_ShowsTheReportForTheChosenLetter()
+        Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Письмо»", "@NAMER_FOR_LIST", "ООО «Письмо»")
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().Answer(Of FrmWARN_168T)(
+            Sub(f)
+                PickResident(f.cmbResidents, "ООО «Письмо»")
+                f.rbtn4609.Checked = True
+                f.tbD_DOC_C.Text = "01.12.2026"
+                f.tbD_DOC_PO.Text = "31.12.2026"
+                f.btnPrint.PerformClick()
+            End Sub)
+            Try
+                Run(main, "mnuWarn_168T_Click")
+            Finally
+                CloseViewers()
+                CloseMainWindow()
+            End Try
+            Assert.True(answers.Texts.Count = 0, String.Join(" | ", answers.Texts))
+        End Using
+        Dim report = Assert.IsType(Of WARN_168T)(ShownReport().ReportSource)
+        Assert.Equal(2, CType(report.DataDefinition.ParameterFields("FLAG_N").CurrentValues(0), CrystalDecisions.Shared.ParameterDiscreteValue).Value)
+        Assert.Equal("'Дата документа с 01.12.2026 по 31.12.2026'", report.DataDefinition.FormulaFields("Descr_Flags").Text)
+    End Sub
+
+End Class
