@@ -20,7 +20,12 @@ Public Class GapsStartTests
         Environment.SetEnvironmentVariable("BCCAS_SERVER", "127.0.0.1,1")
         Try
             Common.gPathIExplorer = "before"
-            Assert.Equal(16, Common.ReadBCCASSET())
+            ' The program's own error box about the unreachable database is closed so that the run goes on.
+            Using closer As New Timer With {.Interval = 1000}
+                AddHandler closer.Tick, Sub() Application.OpenForms.Cast(Of Form).ToList().ForEach(Sub(f) f.Close())
+                closer.Start()
+                Assert.Equal(16, Common.ReadBCCASSET())
+            End Using
             Assert.Equal("before", Common.gPathIExplorer)
         Finally
             Environment.SetEnvironmentVariable("BCCAS_SERVER", server)
