@@ -4,6 +4,10 @@ Imports System.IO
 Imports System.Net
 Imports System.Net.Sockets
 
+' The program's windows are driven from the test threads: the tests run one at a time (Mono's Windows Forms is not
+' safe from several threads at once).
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 Public Class DatabaseFixture
     Implements IDisposable
 
