@@ -91,7 +91,8 @@ Namespace BCCAS
 
         Friend Sub SignIn()
             SyncLock _lock
-                If Bank IsNot Nothing Then Return
+                ' A sign-in whose bank could not be read (database unreachable) is made again on the next call.
+                If Bank IsNot Nothing AndAlso Bank.Loaded Then Return
                 SignInDate = System.DateTime.Today
                 Dim newBank As New Bank(SignInSettings.IntValue("BankID", 1))
                 Dim newUser As New Security.User(SignInSettings.IntValue("UserID", 1), SignInSettings.Value("Login", ""), SignInSettings.BoolValue("IsAudit"))
@@ -149,11 +150,14 @@ Namespace BCCAS
         End Sub
 
         ''' <summary>Reads the bank's details from the database; False when they could not be read.</summary>
+        Friend Loaded As Boolean
+
         Friend Function Load() As Boolean
             Dim cmd As SqlCommand = Security.Sql.NewSqlCommand("dbo.BANKS_SELECT_BY_ID", CommandType.StoredProcedure)
             cmd.Parameters.AddWithValue("@BANK_ID", BankID)
             Dim res As Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmd)
             If res.Status <> Security.ExecuteCommandStatus.Success Then Return False
+            Loaded = True
             If res.DT.Rows.Count > 0 Then
                 For Each column As DataColumn In res.DT.Columns
                     Dim value As Object = res.DT.Rows(0)(column)
