@@ -20,6 +20,8 @@ Public Class FrmVID_KONTR_ADD
 
         Dim cmd As SqlCommand = Current.Sql.NewSqlCommand("dbo.VID_KONTR_INSERT", CommandType.StoredProcedure)
         cmd.Parameters.AddWithValue("@NAMEVID", tbNAMEVID.Text.Trim)
+        ' The contract card reloads its list of kinds with type 3 and selects the new kind in it.
+        cmd.Parameters.AddWithValue("@TYPE", 3)
         cmd.Parameters.Add("@KOD", SqlDbType.VarChar, 10).Direction = ParameterDirection.Output
         Dim info As Security.ExecuteInfo = Security.Sql.ExecuteCommand(cmd)
         If info.Status <> Security.ExecuteCommandStatus.Succeeded Then

@@ -202,9 +202,11 @@ Public Class SqlStore
         Return DBNull.Value
     End Function
 
-    ''' <summary>A row matches when every passed parameter that is a column of the table has its value (NULL and '' match all).</summary>
+    ''' <summary>A row matches when every passed parameter that is a column of the table has its value (NULL and '' match
+    ''' all). @UID names the user who asks (one user signs in here), not a filter.</summary>
     Private Shared Function Matches(r As Dictionary(Of String, Object), passed As Dictionary(Of String, Object), t As Table) As Boolean
         For Each kv In passed
+            If kv.Key.Equals("UID", StringComparison.OrdinalIgnoreCase) Then Continue For
             If TypeOf kv.Value Is DBNull OrElse kv.Value Is Nothing OrElse TdsType.ToText(kv.Value) = "" Then Continue For
             If Not t.Columns.Contains(kv.Key, StringComparer.OrdinalIgnoreCase) Then Continue For
             If Normal(Cell(r, kv.Key)) <> Normal(kv.Value) Then Return False

@@ -81,7 +81,7 @@ Partial Public Class FormsTests
     End Sub
 
     ' 4498-U archive journal, «Прием ИЭС»: an IES of a folder is stored against the archive it names.
-    <Fact(Skip:="Fails in the whole sequential run after the other tests (passes alone); not yet found why.")>
+    <Fact>
     Public Sub EsKvit_StoresTheIesOfItsArchive()
         Dim arj = Insert("U4498_ARHOS_INSERT", "@ARJ_ID", "@BANK_ID", 1, "@ARJ_FILENAME", "AO0001_0000_20240101_001.ARJ")
         Dim regnb = BCCAS.Current.Bank.REGNB.Trim

@@ -21,7 +21,7 @@ Public Class FormsTests
 
     ' Contract card, button «+» next to the kind of contract: the bank's own kind is added to the directory
     ' and handed back for the card to select it.
-    <Fact(Skip:="Fails in the whole sequential run after the other tests (passes alone); not yet found why.")>
+    <Fact>
     Public Sub VidKontrAdd_AddsTheBanksOwnKind()
         Using frm As New FrmVID_KONTR_ADD
             frm.Show()

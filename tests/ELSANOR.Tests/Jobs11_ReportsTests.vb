@@ -70,7 +70,7 @@ Public Class Jobs11_ReportsTests
     End Function
 
     ' 11.16 List of clients: the checked clients are saved as the selection and listed in the report.
-    <Fact(Skip:="Fails after the other report tests of the run (passes alone): the client is missing from the report; not yet found why.")>
+    <Fact>
     Public Sub ListOfClients_ShowsTheClientsInTheReport()
         Insert("RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Отчётный»", "@NAMER_FOR_LIST", "ООО «Отчётный»", "@INN", "7701000016")
         Dim form As New FrmOTCHET_RESIDENTS()
