@@ -167,7 +167,7 @@ Namespace BCCAS.Security
         End Function
 
         Public Shared Function ExecuteCommand(command As SqlCommand) As ExecuteInfo
-            Dim info As New ExecuteInfo()
+            Dim info As New ExecuteCommandInfo()
             Run(command, info, Sub() command.ExecuteNonQuery())
             Return info
         End Function

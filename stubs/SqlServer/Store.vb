@@ -152,6 +152,16 @@ Public Class SqlStore
                     current = rows.FirstOrDefault()
             End Select
 
+            ' An electronic copy's NAME_PATH_URL, as its lists show it: the path or URL, else the name of the file kept here.
+            If tableName = "GRAFIC_FILES" AndAlso res.Sets.Count > 0 Then
+                Dim url = res.Sets(0).Columns.IndexOf("NAME_PATH_URL"), p = res.Sets(0).Columns.IndexOf("PATH"), n = res.Sets(0).Columns.IndexOf("NAME_FILE")
+                If url >= 0 AndAlso p >= 0 AndAlso n >= 0 Then
+                    For Each row In res.Sets(0).Rows
+                        If TypeOf row(url) Is DBNull Then row(url) = If(TypeOf row(p) Is DBNull, row(n), row(p))
+                    Next
+                End If
+            End If
+
             ' Every other result set, and every set of the other verbs, is one row of the status answer.
             Dim firstExtra = If(verb = "SELECT" OrElse verb = "SEL", 1, 0)
             For s = firstExtra To info.Sets.Count - 1
