@@ -150,6 +150,15 @@ Public Class SqlStore
                     Next
                     If rows.Count > 0 Then Save()
                     current = rows.FirstOrDefault()
+                    ' A row named by a key the caller gives, not a number handed out here (a calendar day), is made when missing.
+                    If current Is Nothing AndAlso verb = "UPDATE" AndAlso key IsNot Nothing AndAlso Not key.EndsWith("ID", StringComparison.OrdinalIgnoreCase) AndAlso
+                       passed.ContainsKey(key) AndAlso Not TypeOf passed(key) Is DBNull Then
+                        current = New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+                        For Each kv In passed.Where(Function(x) Not IsStatus(x.Key))
+                            current(kv.Key) = kv.Value
+                        Next
+                        AddRow(tableName, t, current)
+                    End If
             End Select
 
             ' An electronic copy's NAME_PATH_URL, as its lists show it: the path or URL, else the name of the file kept here.

@@ -1,0 +1,177 @@
+' Groups 1-4 of notes/jobs.md, the jobs the other files leave out: the system calendar, the child windows, the
+' client card and its deletion, authorisation from the actions toolbar and a register's filter menu.
+Imports BCCAS.Data
+
+<Collection("Database")>
+Public Class Jobs01_04MoreTests
+    Private ReadOnly db As DatabaseFixture
+
+    Public Sub New(db As DatabaseFixture)
+        Me.db = db
+    End Sub
+
+    Private Function Client(name As String) As Integer
+        Return Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@TYPE", "U")
+    End Function
+
+    ''' <summary>The main window shown with the clients' register open on that client.</summary>
+    Private Shared Function ClientsOn(main As FrmMainNew, id As Integer) As FrmMDI_RESIDENTS
+        ShowMain(main)
+        Run(main, "mnuResidents_Click")
+        FrmMDI_RESIDENTS.RefreshResidents(RowSelect.Down, id)
+        MDI.SelectDocument(MDI.MDIForm.Residents)
+        Assert.Equal(id, MDI.CurrentID.RESIDENT_ID)
+        Return DirectCast(main.GetMDIForm(MDI.MDIForm.Residents), FrmMDI_RESIDENTS)
+    End Function
+
+    Private Shared Sub Toolbar(main As FrmMainNew, button As ToolStripItem)
+        Run(main, "toolActions_ItemClicked", main.toolActions, New ToolStripItemClickedEventArgs(button))
+    End Sub
+
+    ' 1.4 Файл → Календарь системы: a Monday made a day off is saved and shown as one when the calendar opens again.
+    <Fact>
+    Public Sub SystemCalendar_SavesADayOff()
+        Dim monday = New Date(2027, 6, 14)
+        Dim shownOff As Boolean
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmSystemCalendar)(
+                Sub(f)
+                    f.MonthCalendar1.SetDate(monday)
+                    f.rbNoWorkDay.Checked = True
+                    f.tbPrim.Text = "Перенос выходного дня"
+                    f.btnSave.PerformClick()
+                End Sub)
+                Run(main, "mnuSystemCalendar_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Изменения внесены в Календарь системы."))
+            End Using
+            Using answers = New ModalAnswers().Answer(Of FrmSystemCalendar)(
+                Sub(f)
+                    f.MonthCalendar1.SetDate(monday)
+                    shownOff = f.rbNoWorkDay.Checked AndAlso f.tbPrim.Text = "Перенос выходного дня"
+                End Sub)
+                Run(main, "mnuSystemCalendar_Click")
+            End Using
+        Finally
+            CloseMainWindow()
+        End Try
+        Assert.True(shownOff)
+        Dim saved = Rows(db.ConnectionString(), "CALENDAR_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CDate(r("DATE_HW")) = monday)
+        Assert.Equal("H", saved("STATUS"))
+    End Sub
+
+    ' 1.7 Файл → Окно: tiled side by side the register windows share the width; «Закрыть все окна» closes them.
+    <Fact>
+    Public Sub Windows_TileAndCloseAll()
+        Dim main = MainWindow()
+        Try
+            ShowMain(main)
+            Run(main, "mnuUpolnomB_Click")
+            Run(main, "mnuGroups_Click")
+            Run(main, "mnuWndVertical_Click")
+            Dim children = main.MdiChildren
+            Assert.Equal(2, children.Length)
+            Assert.Equal(children(0).Top, children(1).Top)
+            Assert.NotEqual(children(0).Left, children(1).Left)
+            Run(main, "mnuWndCloseAll_Click")
+            Application.DoEvents()
+            Assert.Empty(main.MdiChildren)
+        Finally
+            CloseMainWindow()
+        End Try
+    End Sub
+
+    ' 3.3 Клиенты Банка → Клиенты Банка → «Добавить»: the client card writes a new legal entity.
+    <Fact>
+    Public Sub ClientCard_AddsAClient()
+        Dim main = MainWindow()
+        Try
+            ShowMain(main)
+            Run(main, "mnuResidents_Click")
+            Using answers = New ModalAnswers With {.Yes = True}
+                answers.Answer(Of FrmRESIDENT)(
+                    Sub(f)
+                        f.cmbTYPE.SelectedValue = "U"
+                        f.cmbPR_REZ.SelectedValue = "R"
+                        f.tbNAMER.Text = "ООО «Новый клиент»"
+                        f.tbINN.Text = "7701234567"
+                        f.buttonSave.PerformClick()
+                    End Sub)
+                DirectCast(main.GetMDIForm(MDI.MDIForm.Residents), MDI.IMDI).Add()
+            End Using
+        Finally
+            CloseMainWindow()
+        End Try
+        Dim saved = Rows(db.ConnectionString(), "RESIDENTS_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("INN").ToString() = "7701234567")
+        Assert.Equal("ООО «Новый клиент»", saved("NAMER"))
+        Assert.Equal("U", saved("TYPE"))
+        Assert.Equal("R", saved("PR_REZ"))
+    End Sub
+
+    ' 3.4 «Удалить» (toolbar) and «Удалить досье» (context menu) remove a client after the user's «Да».
+    <Fact>
+    Public Sub DeleteClient_AndDossier()
+        Dim first = Client("ООО «Удалить»")
+        Dim second = Client("ООО «Удалить досье»")
+        Dim main = MainWindow()
+        Try
+            Dim register = ClientsOn(main, first)
+            Using answers As New ModalAnswers With {.Yes = True}
+                Toolbar(main, main.btnDelete)
+            End Using
+            register.GridResidents.SetCurrentRow(New PrimaryKey From {{"RESIDENT_ID", second}})
+            Using answers As New ModalAnswers With {.Yes = True}
+                Run(register, "DocumentsContextMenu_ItemClicked", register.DocumentsContextMenu, New ToolStripItemClickedEventArgs(register.menuDeleteAll))
+            End Using
+            Assert.DoesNotContain(register.GridResidents.Rows.Cast(Of DataGridViewRow), Function(r) {first, second}.Contains(CInt(r.Cells("RESIDENT_ID").Value)))
+        Finally
+            CloseMainWindow()
+        End Try
+        Dim left = Rows(db.ConnectionString(), "RESIDENTS_SELECT").Rows.Cast(Of DataRow).Select(Function(r) CInt(r("RESIDENT_ID"))).ToList()
+        Assert.DoesNotContain(first, left)
+        Assert.DoesNotContain(second, left)
+    End Sub
+
+    ' 4.3 «Авторизовать» on the actions toolbar authorises the current payment.
+    <Fact>
+    Public Sub Authorise_FromTheToolbar()
+        Dim main = MainWindow()
+        Dim opl As Integer
+        Try
+            Dim id = Client("ООО «Авторизация»")
+            ClientsOn(main, id)
+            opl = Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", id, "@NPP", 1, "@D_REFER", New Date(2024, 3, 1),
+                         "@DIRECTION", "1", "@KODOP", "10100", "@VALP", "840", "@SUMP", 100D, "@VALK", "840", "@SUMK", 100D)
+            Run(main, "mnuOplata_Click")
+            Dim register = DirectCast(main.GetMDIForm(MDI.MDIForm.Oplata), FrmMDI_OPLATA)
+            register.Table.SetCurrentRow(New PrimaryKey From {{"OPL_ID", opl}})
+            MDI.SelectDocument(MDI.MDIForm.Oplata)
+            Using answers As New ModalAnswers()
+                Toolbar(main, main.btnAuthorization)
+            End Using
+        Finally
+            CloseMainWindow()
+        End Try
+        Dim row = Rows(db.ConnectionString(), "OPLATA_SEL_BY_ID", "@OPL_ID", opl).Rows(0)
+        Assert.False(IsDBNull(row("D_AUTHORISE")))
+    End Sub
+
+    ' 4.7 «Фильтр» on the actions toolbar drops down the register's own filter menu; a filter chosen there
+    ' reloads the register under its name.
+    <Fact>
+    Public Sub Filter_TheRegistersMenuRetitlesIt()
+        Dim main = MainWindow()
+        Try
+            ShowMain(main)
+            Run(main, "mnuUpolnomB_Click")
+            Dim register = DirectCast(main.GetMDIForm(MDI.MDIForm.UpolnomB), FrmMDI_UPOLNOM_B)
+            Assert.Same(register.FilterMenu, main.btnFilter.DropDown)
+            Run(register, "DocumentsContextMenuFilter_ItemClicked", register.FilterMenu, New ToolStripItemClickedEventArgs(register.menuFilterBlock))
+            Assert.Equal("Уполномоченные лица Банка - заблокированные", register.Text)
+        Finally
+            FrmMDI_UPOLNOM_B.Filter = FrmMDI_UPOLNOM_B.FilterUpolnomB.All
+            CloseMainWindow()
+        End Try
+    End Sub
+
+End Class
