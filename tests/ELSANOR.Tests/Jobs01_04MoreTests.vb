@@ -84,6 +84,7 @@ Public Class Jobs01_04MoreTests
     ' 3.3 Клиенты Банка → Клиенты Банка → «Добавить»: the client card writes a new legal entity.
     <Fact>
     Public Sub ClientCard_AddsAClient()
+        Dim texts As List(Of String) = Nothing
         Dim main = MainWindow()
         Try
             ShowMain(main)
@@ -92,17 +93,22 @@ Public Class Jobs01_04MoreTests
                 answers.Answer(Of FrmRESIDENT)(
                     Sub(f)
                         f.cmbTYPE.SelectedValue = "U"
+                        Run(f, "cmbTYPE_SelectionChangeCommitted")
                         f.cmbPR_REZ.SelectedValue = "R"
+                        Run(f, "cmbPR_REZ_SelectionChangeCommitted")
                         f.tbNAMER.Text = "ООО «Новый клиент»"
                         f.tbINN.Text = "7701234567"
                         f.buttonSave.PerformClick()
                     End Sub)
                 DirectCast(main.GetMDIForm(MDI.MDIForm.Residents), MDI.IMDI).Add()
+                texts = answers.Texts
             End Using
         Finally
             CloseMainWindow()
         End Try
-        Dim saved = Rows(db.ConnectionString(), "RESIDENTS_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("INN").ToString() = "7701234567")
+        Dim found = Rows(db.ConnectionString(), "RESIDENTS_SELECT").Rows.Cast(Of DataRow).Where(Function(r) r("INN").ToString() = "7701234567").ToList()
+        Assert.True(found.Count = 1, String.Join(" | ", texts))
+        Dim saved = found(0)
         Assert.Equal("ООО «Новый клиент»", saved("NAMER"))
         Assert.Equal("U", saved("TYPE"))
         Assert.Equal("R", saved("PR_REZ"))
