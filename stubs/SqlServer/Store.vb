@@ -35,7 +35,7 @@ Public Class SqlStore
     Private snapshot As Dictionary(Of String, Table)
     Private snapshotOwner As Object
 
-    Private Shared ReadOnly Verbs As String() = {"SELECT", "SEL", "INSERT", "UPDATE", "SET", "DELETE", "CLOSE", "AUTHORISE"}
+    Private Shared ReadOnly Verbs As String() = {"SELECT", "SEL", "INSERT", "UPDATE", "SET", "DELETE", "CLOSE", "AUTHORISE", "DEF"}
 
     Public Sub New(folder As String)
         DataFile = Path.Combine(folder, DatabaseName & ".tsv")
@@ -131,6 +131,14 @@ Public Class SqlStore
                         current(key) = newKey
                     End If
                     AddRow(tableName, t, current)
+                Case "DEF"
+                    ' *_DEF_NPP: the next number (NPP) after the highest of the rows matching the passed client.
+                    Dim last = t.Rows.Where(Function(r) Matches(r, passed, t)).Select(Function(r) Normal(Cell(r, "NPP"))).
+                        Select(Function(v) If(Decimal.TryParse(v, NumberStyles.Float, CultureInfo.InvariantCulture, Nothing), Decimal.Parse(v, CultureInfo.InvariantCulture), 0D)).DefaultIfEmpty(0D).Max()
+                    Dim rs As New ResultSet()
+                    rs.Columns.Add("NPP")
+                    rs.Rows.Add(New Object() {CInt(Math.Floor(last)) + 1})
+                    res.Sets.Add(rs)
                 Case "UPDATE", "SET", "DELETE", "CLOSE", "AUTHORISE"
                     Dim rows = t.Rows.Where(Function(r) IsKeyRow(r, passed, key)).ToList()
                     For Each r In rows
@@ -153,7 +161,7 @@ Public Class SqlStore
             End Select
 
             ' Every other result set, and every set of the other verbs, is one row of the status answer.
-            Dim firstExtra = If(verb = "SELECT" OrElse verb = "SEL", 1, 0)
+            Dim firstExtra = If(verb = "SELECT" OrElse verb = "SEL" OrElse verb = "DEF", 1, 0)
             For s = firstExtra To info.Sets.Count - 1
                 Dim cols = If(info.Sets(s).Count > 0, info.Sets(s), New List(Of String) From {"RC"})
                 Dim rs As New ResultSet()
