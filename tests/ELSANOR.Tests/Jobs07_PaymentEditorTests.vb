@@ -123,4 +123,118 @@ Public Class Jobs07_PaymentEditorTests
         End Using
     End Sub
 
+    ''' <summary>The editor opened by the list's Add (or Edit on the payment given), handed to a step while it is shown.</summary>
+    Private Shared Function InEditor(list As FrmMDI_OPLATA, stepOn As Action(Of FrmOplataD), Optional edit As Boolean = False) As List(Of String)
+        Using answers = New ModalAnswers().Answer(Of FrmOplataD)(stepOn)
+            If edit Then list.Edit() Else list.Add()
+            Return answers.Texts
+        End Using
+    End Function
+
+    Private Shared Function Member(target As Object, name As String) As Object
+        Dim p = target.GetType().GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance)
+        Return If(p IsNot Nothing, p.GetValue(target), target.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(target))
+    End Function
+
+    ' 7.2: the operation code's name is looked up when the code field is left (an unknown code clears it), typing
+    ' a code drops the hint of the one chosen before; leaving the contract currency equal to the payment's copies
+    ' the sum; Enter in the detailing combo moves on.
+    <Fact>
+    Public Sub EditorFields_OperationNameAndContractSumFollowTheCodes()
+        Using jobs As New DocumentJobs(db)
+            Dim list = jobs.Open(Of FrmMDI_OPLATA)(MDI.MDIForm.Oplata)
+            Dim texts = InEditor(list,
+                Sub(f)
+                    Dim kodop = Control(Of ComboBox)(f, "cmbKODOP"), name = Control(Of TextBox)(f, "tbKODOP")
+                    Dim hint = DirectCast(Member(f, "ToolTipKODOP"), ToolTip)
+                    kodop.SelectedIndex = kodop.FindStringExact("10100")
+                    Assert.Equal("Авансовый платеж за вывозимые товары", hint.GetToolTip(kodop))
+                    kodop.Text = "111"
+                    Assert.Equal("", hint.GetToolTip(kodop))
+                    Raise(kodop, "OnLostFocus")
+                    Assert.Equal("", name.Text)
+                    kodop.Text = "11100"
+                    Raise(kodop, "OnLostFocus")
+                    Assert.Equal("Расчеты за вывезенные товары", name.Text)
+
+                    Pick(f, "cmbVALP", "840")
+                    Dim sump = Control(Of TextBox)(f, "tbSUMP")
+                    sump.Text = "1500"
+                    Dim valk = Control(Of ComboBox)(f, "cmbVALK"), sumk = Control(Of TextBox)(f, "tbSUMK")
+                    valk.SelectedIndex = valk.FindStringExact("978")
+                    Raise(valk, "OnLostFocus")
+                    Assert.Equal("", sumk.Text)
+                    valk.SelectedIndex = valk.FindStringExact("840")
+                    Raise(valk, "OnLostFocus")
+                    Assert.Equal(sump.Text, sumk.Text)
+                    Assert.Equal(1500D, CDec(sumk.Text))
+
+                    Dim type = Control(Of ComboBox)(f, "cmbTYPE")
+                    Dim down As New KeyEventArgs(Keys.Enter), press As New KeyPressEventArgs(ControlChars.Cr)
+                    Raise(type, "OnKeyDown", down)
+                    Raise(type, "OnKeyPress", press)
+                    Assert.True(down.Handled)
+                    Assert.True(press.Handled)
+                End Sub)
+            Assert.Empty(texts)
+        End Using
+    End Sub
+
+    ' 7.2: the settlement through the resident's accounts abroad opens the account-abroad fields and the country of
+    ' the bank abroad; a country code left there is looked up in the list, an unknown one is refused.
+    <Fact>
+    Public Sub EditorFields_SettlementAbroadOpensTheBankCountryWhichIsChecked()
+        Using jobs As New DocumentJobs(db)
+            Dim list = jobs.Open(Of FrmMDI_OPLATA)(MDI.MDIForm.Oplata)
+            Dim texts = InEditor(list,
+                Sub(f)
+                    Dim abroad = Control(Of CheckBox)(f, "chkPRIZ_OUT"), country = Control(Of ComboBox)(f, "cmbKODS_IN_BANK")
+                    Dim countryName = Control(Of ComboBox)(f, "cmbKodsInBank_CountryName")
+                    Assert.False(country.Enabled)
+                    abroad.Checked = True
+                    Assert.True(country.Enabled)
+                    Assert.True(Control(Of ComboBox)(f, "cmbZARUBEZH_SCHET").Enabled)
+                    Assert.True(Control(Of Button)(f, "btnZarubezhSchet_Add").Enabled)
+
+                    country.Text = "276"
+                    Raise(country, "OnValidated")
+                    Assert.Equal("ГЕРМАНИЯ", countryName.Text)
+                    country.Text = "999"
+                    Raise(country, "OnValidated")
+                    Assert.Equal(-1, countryName.SelectedIndex)
+
+                    abroad.Checked = False
+                    Assert.False(country.Enabled)
+                    Assert.False(Control(Of Button)(f, "btnZarubezhSchet_Add").Enabled)
+                End Sub)
+            Assert.Equal(1, texts.Count)
+            Assert.Contains("Код страны отсутствует в справочнике.", texts(0))
+        End Using
+    End Sub
+
+    ' 7.2: «Авторизовать» in the editor of a loaded payment authorises it through the payments list and turns into
+    ' «Отменить авторизацию», which cancels it.
+    <Fact>
+    Public Sub EditorAuthorise_SetsAndClearsThePaymentsAuthorisation()
+        Using jobs As New DocumentJobs(db)
+            Dim opl = Payment(jobs, 1, 100D)
+            Dim list = jobs.Open(Of FrmMDI_OPLATA)(MDI.MDIForm.Oplata)
+            Dim authorised As Object = Nothing
+            Dim texts = InEditor(list,
+                Sub(f)
+                    Dim autor = Control(Of Button)(f, "BtnAutor")
+                    Assert.True(autor.Enabled)
+                    Assert.Equal("Авторизовать", autor.Text)
+                    autor.PerformClick()
+                    Assert.Equal("Отменить авторизацию", autor.Text)
+                    authorised = jobs.Rows("OPLATA_SEL_BY_ID", "@OPL_ID", opl).Rows(0)("D_AUTHORISE")
+                    autor.PerformClick()
+                    Assert.Equal("Авторизовать", autor.Text)
+                End Sub, edit:=True)
+            Assert.Empty(texts)
+            Assert.IsType(Of Date)(authorised)
+            Assert.True(IsDBNull(jobs.Rows("OPLATA_SEL_BY_ID", "@OPL_ID", opl).Rows(0)("D_AUTHORISE")))
+        End Using
+    End Sub
+
 End Class
