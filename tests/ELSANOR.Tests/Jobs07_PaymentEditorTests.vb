@@ -29,9 +29,9 @@ Public Class Jobs07_PaymentEditorTests
     End Function
 
     ''' <summary>A payment saved as the editor saves it (OPLATA_INSERT with the editor's fields).</summary>
-    Private Shared Function Payment(jobs As DocumentJobs, npp As Integer, sum As Decimal) As Integer
+    Private Shared Function Payment(jobs As DocumentJobs, npp As Integer, sum As Decimal, Optional direction As String = "1") As Integer
         Return jobs.Insert("OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", jobs.ResidentID, "@NPP", npp, "@D_REFER", New Date(2024, 3, 4),
-                           "@DIRECTION", "1", "@KODOP", "10100", "@VALP", "840", "@SUMP", sum, "@VALK", "840", "@SUMK", sum,
+                           "@DIRECTION", direction, "@KODOP", "10100", "@VALP", "840", "@SUMP", sum, "@VALK", "840", "@SUMK", sum,
                            "@KODS", "840", "@PRIZ_138", "2", "@PR_PRED_DOC", 4, "@D_LOAD", New Date(2024, 3, 5))
     End Function
 
@@ -234,6 +234,33 @@ Public Class Jobs07_PaymentEditorTests
             Assert.Empty(texts)
             Assert.IsType(Of Date)(authorised)
             Assert.True(IsDBNull(jobs.Rows("OPLATA_SEL_BY_ID", "@OPL_ID", opl).Rows(0)("D_AUTHORISE")))
+        End Using
+    End Sub
+
+    ' 7.1: «Расширенный фильтр» of the payments list: the direction chosen in FrmMDI_OPLATA_FILTER narrows the list.
+    <Fact>
+    Public Sub AdvancedFilter_NarrowsThePaymentsListToTheChosenDirection()
+        Using jobs As New DocumentJobs(db)
+            Payment(jobs, 1, 100D, "1")
+            Dim outgoing = Payment(jobs, 2, 50D, "2")
+            Dim list = jobs.Open(Of FrmMDI_OPLATA)(MDI.MDIForm.Oplata)
+            Assert.Equal(2, Listed(list).Count)
+            Try
+                Using answers = New ModalAnswers().Answer(Of FrmMDI_OPLATA_FILTER)(
+                    Sub(f)
+                        Pick(f, "cmbDirection", "2")
+                        Control(Of Button)(f, "btnOK").PerformClick()
+                    End Sub)
+                    Run(list, "DocumentsContextMenuFilter_ItemClicked", Member(list, "DocumentsContextMenuFilter"),
+                        New ToolStripItemClickedEventArgs(DirectCast(Member(list, "menuFilterAdvanced"), ToolStripItem)))
+                    Assert.Empty(answers.Texts)
+                End Using
+                Assert.Equal(FrmMDI_OPLATA.FilterOplata.Advanced, FrmMDI_OPLATA.Filter)
+                Assert.Equal({outgoing}, Listed(list))
+            Finally
+                FrmMDI_OPLATA.Filter = FrmMDI_OPLATA.FilterOplata.All
+                FrmMDI_OPLATA_FILTER.pDirection = ""
+            End Try
         End Using
     End Sub
 
