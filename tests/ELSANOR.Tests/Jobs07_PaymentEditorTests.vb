@@ -24,14 +24,23 @@ Public Class Jobs07_PaymentEditorTests
         GetType(Windows.Forms.Control).GetMethod(onEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {If(e, EventArgs.Empty)})
     End Sub
 
+    ''' <summary>Brings the tab page holding the control to the front, as the user does before using it.</summary>
+    Private Shared Sub ShowTab(c As Windows.Forms.Control)
+        Dim p = c.Parent
+        While p IsNot Nothing
+            If TypeOf p Is TabPage Then DirectCast(p.Parent, TabControl).SelectedTab = DirectCast(p, TabPage)
+            p = p.Parent
+        End While
+    End Sub
+
     Private Shared Function Listed(frm As FrmMDI_OPLATA) As List(Of Integer)
         Return CType(frm.Table, DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("OPL_ID").Value)).ToList()
     End Function
 
     ''' <summary>A payment saved as the editor saves it (OPLATA_INSERT with the editor's fields).</summary>
-    Private Shared Function Payment(jobs As DocumentJobs, npp As Integer, sum As Decimal, Optional direction As String = "1") As Integer
+    Private Shared Function Payment(jobs As DocumentJobs, npp As Integer, sum As Decimal, Optional direction As String = "1", Optional kodop As String = "10100") As Integer
         Return jobs.Insert("OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", jobs.ResidentID, "@NPP", npp, "@D_REFER", New Date(2024, 3, 4),
-                           "@DIRECTION", direction, "@KODOP", "10100", "@VALP", "840", "@SUMP", sum, "@VALK", "840", "@SUMK", sum,
+                           "@DIRECTION", direction, "@KODOP", kodop, "@VALP", "840", "@SUMP", sum, "@VALK", "840", "@SUMK", sum,
                            "@KODS", "840", "@PRIZ_138", "2", "@PR_PRED_DOC", 4, "@D_LOAD", New Date(2024, 3, 5))
     End Function
 
@@ -261,6 +270,60 @@ Public Class Jobs07_PaymentEditorTests
                 FrmMDI_OPLATA.Filter = FrmMDI_OPLATA.FilterOplata.All
                 FrmMDI_OPLATA_FILTER.pDirection = ""
             End Try
+        End Using
+    End Sub
+
+    ' 7.3: in the card of a payment with operation code 61210 a customs declaration is added (FrmOplata_DT), its
+    ' sum corrected and the declaration removed again; the table of declarations follows each step.
+    <Fact>
+    Public Sub PaymentDeclarations_AddCorrectAndRemoveADeclaration()
+        Using jobs As New DocumentJobs(db)
+            Dim opl = Payment(jobs, 1, 100D, kodop:="61210")
+            Dim list = jobs.Open(Of FrmMDI_OPLATA)(MDI.MDIForm.Oplata)
+            Dim declarations = Function() jobs.Rows("OPLATA_DT_SELECT", "@OPL_ID", opl)
+            Dim counts As New List(Of Integer)
+            Dim texts As List(Of String)
+            Using answers = New ModalAnswers With {.Yes = True}
+                answers.Answer(Of FrmOplataD)(
+                    Sub(f)
+                        Dim grid = Control(Of DataGridView)(f, "gridDT")
+                        ShowTab(grid)
+                        Control(Of Button)(f, "btnDTAdd").PerformClick()
+                        counts.Add(grid.Rows.Count)
+                        Control(Of Button)(f, "btnDTEdit").PerformClick()
+                        Control(Of Button)(f, "btnDTRemove").PerformClick()
+                        counts.Add(grid.Rows.Count)
+                    End Sub)
+                answers.Answer(Of FrmOplata_DT)(
+                    Sub(d)
+                        If d.Text.StartsWith("Добавление") Then
+                            Control(Of TextBox)(d, "tbND").Text = "10702010/040324/0012345"
+                            Control(Of TextBox)(d, "tbG0121").Text = "40"
+                            Dim valk = Control(Of ComboBox)(d, "cmbVALK")
+                            valk.SelectedIndex = valk.FindStringExact("USD")
+                            Control(Of TextBox)(d, "tbG222").Text = "100"
+                            Control(Of TextBox)(d, "tbG28221").Text = "010"
+                            Control(Of TextBox)(d, "tbG28212").Text = "00"
+                        Else
+                            Assert.Equal("10702010/040324/0012345", Control(Of TextBox)(d, "tbND").Text)
+                            Control(Of TextBox)(d, "tbG222").Text = "80"
+                        End If
+                        Control(Of Button)(d, "btnSave").PerformClick()
+                        If d.Text.StartsWith("Коррекция") Then
+                            Dim row = declarations().Rows(0)
+                            Assert.Equal(80D, CDec(row("G222")))
+                            Assert.Equal("USD", CStr(row("G221")))
+                        End If
+                    End Sub)
+                list.Edit()
+                texts = answers.Texts
+            End Using
+            Assert.True(texts.Count = 4, String.Join(" | ", texts))
+            Assert.Contains("Информация ДТ добавлена.", texts(0))
+            Assert.Contains("Удалить информацию о ДТ?", texts(2))
+            Assert.Contains("Информация ДТ удалена.", texts(3))
+            Assert.Equal({1, 0}, counts)
+            Assert.Equal(0, declarations().Rows.Count)
         End Using
     End Sub
 
