@@ -327,4 +327,50 @@ Public Class Jobs07_PaymentEditorTests
         End Using
     End Sub
 
+    ' 7.2: «+» beside the counterparty and beside the account abroad open their cards (FrmIn_PartnerD,
+    ' FrmZARUBEZH_SCHETD); what is saved there is listed and chosen in the payment.
+    <Fact>
+    Public Sub EditorAddButtons_TheNewCounterpartyAndAccountAbroadAreChosen()
+        Using jobs As New DocumentJobs(db)
+            Dim list = jobs.Open(Of FrmMDI_OPLATA)(MDI.MDIForm.Oplata)
+            Dim partner As Object = Nothing, account As Object = Nothing, partnerName As String = Nothing
+            Using answers = New ModalAnswers().
+                Answer(Of FrmOplataD)(
+                    Sub(f)
+                        Dim add = Control(Of Button)(f, "btnAddInPartner")
+                        ShowTab(add)
+                        add.PerformClick()
+                        Dim partners = Control(Of ComboBox)(f, "cmbListInPartner")
+                        partner = partners.SelectedValue
+                        partnerName = partners.Text
+                        Dim abroad = Control(Of CheckBox)(f, "chkPRIZ_OUT")
+                        ShowTab(abroad)
+                        abroad.Checked = True
+                        Control(Of Button)(f, "btnZarubezhSchet_Add").PerformClick()
+                        account = Control(Of ComboBox)(f, "cmbZARUBEZH_SCHET").SelectedValue
+                    End Sub).
+                Answer(Of FrmIn_PartnerD)(
+                    Sub(p)
+                        p.TxtName.Text = "Global Trading GmbH"
+                        p.CmbCountry.SelectedIndex = p.CmbCountry.FindStringExact("276")
+                        p.BtnAdd.PerformClick()
+                    End Sub).
+                Answer(Of FrmZARUBEZH_SCHETD)(
+                    Sub(z)
+                        z.tbNAMEB.Text = "Deutsche Bank AG"
+                        z.cmbKODS.SelectedIndex = z.cmbKODS.FindStringExact("276")
+                        z.tbSWIFT.Text = "DEUTDEFF"
+                        z.tbN_SCHET.Text = "DE89370400440532013000"
+                        z.btnSave.PerformClick()
+                    End Sub)
+                list.Add()
+            End Using
+            Dim savedPartner = jobs.Rows("IN_PART_SELECT", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single()
+            Assert.Equal(savedPartner("PARTNER_ID"), partner)
+            Assert.Equal("Global Trading GmbH", partnerName)
+            Dim savedAccount = jobs.Rows("ZARUBEZH_SCHET_SELECT", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single()
+            Assert.Equal(savedAccount("SCHET_ID"), account)
+        End Using
+    End Sub
+
 End Class
