@@ -35,7 +35,7 @@ Public Class SqlStore
     Private snapshot As Dictionary(Of String, Table)
     Private snapshotOwner As Object
 
-    Private Shared ReadOnly Verbs As String() = {"SELECT", "SEL", "INSERT", "UPDATE", "SET", "DELETE", "CLOSE", "AUTHORISE", "DEF"}
+    Private Shared ReadOnly Verbs As String() = {"SELECT", "SEL", "INSERT", "UPDATE", "SET", "DELETE", "CLOSE", "AUTHORISE"}
 
     Public Sub New(folder As String)
         DataFile = Path.Combine(folder, DatabaseName & ".tsv")
@@ -88,6 +88,9 @@ Public Class SqlStore
             Dim sv = Split(name)
             Dim tableName = If(info.Table <> "", info.Table, sv.Item1)
             Dim verb = sv.Item2
+            ' *_DEF_NPP (and *_DEF_NPP_BY_...): the next number among the rows of the entity before it.
+            Dim numberAt = name.IndexOf("_DEF_NPP", StringComparison.OrdinalIgnoreCase)
+            If numberAt > 0 Then tableName = name.Substring(0, numberAt) : verb = "DEF"
             ' A name without a verb whose line names a table (the schema queries) reads that table.
             If verb = "" AndAlso info.Table <> "" Then verb = "SELECT"
             Dim passed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)

@@ -339,7 +339,7 @@ Public Class Jobs11_ReportsTests
     <Fact>
     Public Sub AdvancePayments_ShowsTheReport()
         SeedClient("ООО «Аванс»")
-        Insert("VIDOP_INSERT", "@RC", "@TYPE", 0, "@KOD", "11100", "@NAMEOP_INS", "Авансовый платёж")
+        Insert("VIDOP_INSERT", "@RC", "@KOD", "11100", "@NAMEOP_INS", "Авансовый платёж")
         Dim form As New FrmOTCHET_OPLATA_ADVANCE()
         Dim text = Run(form, Sub()
                                  Dim codes = Field(Of CheckedListBox)(form, "ChkLstBoxKODOP")
