@@ -79,6 +79,28 @@ Public Class Jobs07_PaymentEditorTests
         End Using
     End Sub
 
+    ' 7.2: the editor's checks: equal currencies with different sums are refused and nothing is saved.
+    <Fact>
+    Public Sub AddPayment_DifferentSumsInOneCurrencyAreRefused()
+        Using jobs As New DocumentJobs(db)
+            Dim list = jobs.Open(Of FrmMDI_OPLATA)(MDI.MDIForm.Oplata)
+            Dim texts = InEditor(list,
+                Sub(f)
+                    Pick(f, "cmbDIRECTION", "1")
+                    Control(Of ComboBox)(f, "cmbKODOP").Text = "10100"
+                    Pick(f, "cmbVALP", "840")
+                    Control(Of TextBox)(f, "tbSUMP").Text = "150"
+                    Pick(f, "cmbVALK", "840")
+                    Control(Of TextBox)(f, "tbSUMK").Text = "140"
+                    Control(Of Windows.Forms.Control)(f, "tbD_REFER").Text = "04.03.2024"
+                    Run(f, "BtnAdd_Click")
+                End Sub)
+            Assert.Equal(1, texts.Count)
+            Assert.Contains("Разные значения суммы платежа в валюте цены контракта и в валюте платежа при одинаковых валютах.", texts(0))
+            Assert.Equal(0, jobs.Rows("OPLATA_SELECT_181", "@RESIDENT_ID", jobs.ResidentID).Rows.Count)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub EditPayment_TheEditorSavesTheChangedSum() ' 7.2
         Using jobs As New DocumentJobs(db)
