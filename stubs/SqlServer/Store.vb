@@ -238,6 +238,8 @@ Public Class SqlStore
         For Each kv In passed
             If kv.Key.Equals("UID", StringComparison.OrdinalIgnoreCase) Then Continue For
             If TypeOf kv.Value Is DBNull OrElse kv.Value Is Nothing OrElse TdsType.ToText(kv.Value) = "" Then Continue For
+            ' The net number 000 is the operator who sees every client's records.
+            If kv.Key.Equals("NSET", StringComparison.OrdinalIgnoreCase) AndAlso TdsType.ToText(kv.Value).Trim() = "000" Then Continue For
             If Not t.Columns.Contains(kv.Key, StringComparer.OrdinalIgnoreCase) Then Continue For
             If Normal(Cell(r, kv.Key)) <> Normal(kv.Value) Then Return False
         Next

@@ -81,10 +81,43 @@ Public Class Jobs01_04MoreTests
         End Try
     End Sub
 
+    ' 2.8 Файл → Настройка → Печать документов → Печать логотипа Банка: the logo chosen for passports is kept in
+    ' the settings file and used from now on.
+    <Fact>
+    Public Sub PrintLogo_IsKeptInTheSettings()
+        Dim logo = IO.Path.Combine(IO.Path.GetTempPath(), "logo_" & Guid.NewGuid().ToString("N") & ".png")
+        Using image As New Bitmap(4, 4)
+            image.Save(logo)
+        End Using
+        Dim beforePath = gPath_LOGO_PS, beforeFlag = gPR_LOGO_PS
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmPrintImage)(
+                Sub(f)
+                    f.chkLOGO_PS.Checked = True
+                    f.tbPathLOGO_PS.Text = logo
+                    f.btnSave.PerformClick()
+                End Sub)
+                Run(main, "MnuPrintLOGO_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("охранение настроек выполнено."))
+            End Using
+            Assert.Equal(logo, gPath_LOGO_PS)
+            Assert.Equal(logo, GetPrivateIni(gAppName, "Path_LOGO_PS", gBCCASSETFileName))
+            Assert.Equal("*", GetPrivateIni(gAppName, "PR_LOGO_PS", gBCCASSETFileName))
+        Finally
+            gPath_LOGO_PS = beforePath : gPR_LOGO_PS = beforeFlag
+            SetPrivateIni(gAppName, "Path_LOGO_PS", beforePath, gBCCASSETFileName)
+            SetPrivateIni(gAppName, "PR_LOGO_PS", beforeFlag, gBCCASSETFileName)
+            CloseMainWindow()
+            IO.File.Delete(logo)
+        End Try
+    End Sub
+
     ' 3.3 Клиенты Банка → Клиенты Банка → «Добавить»: the client card writes a new legal entity.
     <Fact>
     Public Sub ClientCard_AddsAClient()
         Dim texts As List(Of String) = Nothing
+        Dim inn = "77" & New Random().Next(10000000, 99999999)
         Dim main = MainWindow()
         Try
             ShowMain(main)
@@ -97,7 +130,7 @@ Public Class Jobs01_04MoreTests
                         f.cmbPR_REZ.SelectedValue = "R"
                         Run(f, "cmbPR_REZ_SelectionChangeCommitted")
                         f.tbNAMER.Text = "ООО «Новый клиент»"
-                        f.tbINN.Text = "7701234567"
+                        f.tbINN.Text = inn
                         f.buttonSave.PerformClick()
                     End Sub)
                 DirectCast(main.GetMDIForm(MDI.MDIForm.Residents), MDI.IMDI).Add()
@@ -106,7 +139,7 @@ Public Class Jobs01_04MoreTests
         Finally
             CloseMainWindow()
         End Try
-        Dim found = Rows(db.ConnectionString(), "RESIDENTS_SELECT").Rows.Cast(Of DataRow).Where(Function(r) r("INN").ToString() = "7701234567").ToList()
+        Dim found = Rows(db.ConnectionString(), "RESIDENTS_SELECT").Rows.Cast(Of DataRow).Where(Function(r) r("INN").ToString() = inn).ToList()
         Assert.True(found.Count = 1, String.Join(" | ", texts))
         Dim saved = found(0)
         Assert.Equal("ООО «Новый клиент»", saved("NAMER"))
