@@ -28,6 +28,31 @@ Public Class Jobs01_04MoreTests
         Run(main, "toolActions_ItemClicked", main.toolActions, New ToolStripItemClickedEventArgs(button))
     End Sub
 
+    ' 1.3 Файл → Поиск документов: a client found by its INN alone is opened in the clients' register.
+    <Fact>
+    Public Sub GlobalSearch_FindsAClientByInnAndOpensIt()
+        Dim inn = "78" & New Random().Next(10000000, 99999999)
+        Dim found = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Найденный»", "@NAMER_FOR_LIST", "ООО «Найденный»", "@INN", inn)
+        Client("ООО «Другой»")
+        Dim main = MainWindow()
+        Try
+            ShowMain(main)
+            Using answers As New ModalAnswers()
+                Run(main, "mnuFind_Click")
+                Dim search = FFrmSearch
+                search.tabGlobalSearch.SelectedTab = search.tabResident
+                search.tbINN.Text = inn
+                search.btnFindResident.PerformClick()
+                Assert.Equal({found}, search.GridResidents.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("RESIDENT_ID").Value)).ToArray())
+                search.Close()
+            End Using
+            Assert.True(main.IsMdiFormOpen(MDI.MDIForm.Residents))
+            Assert.Equal(found, MDI.CurrentID.RESIDENT_ID)
+        Finally
+            CloseMainWindow()
+        End Try
+    End Sub
+
     ' 1.4 Файл → Календарь системы: a Monday made a day off is saved and shown as one when the calendar opens again.
     <Fact>
     Public Sub SystemCalendar_SavesADayOff()
