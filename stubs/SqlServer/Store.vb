@@ -80,6 +80,7 @@ Public Class SqlStore
     Public Function [Call](name As String, args As List(Of SqlArg)) As CallResult
         SyncLock gate
             Dim res As New CallResult()
+            If name = "RESIDENTS_MOVE_REKVIZIT_TO_UK" Then Return MoveRequisitesToUK(args)
             If CallFunction(name, args, res) Then Return res
             If name = "DOCUMENTS_CLOSE_OPEN" Then Return CloseOpenDocuments(args)
             Dim info As ProcInfo = Nothing
@@ -306,6 +307,34 @@ Public Class SqlStore
         rs.Columns.Add("RC")
         rs.Rows.Add(New Object() {0})
         res.Sets.Add(rs)
+        Return res
+    End Function
+
+    ''' <summary>RESIDENTS_MOVE_REKVIZIT_TO_UK: the client's requisites copied into its UK (PS) open for editing, with
+    ''' @PRIZ 1 only those on register (no D_CLOSE); @UCOUNT the number updated.</summary>
+    Private Function MoveRequisitesToUK(args As List(Of SqlArg)) As CallResult
+        Dim passed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+        For Each a In args
+            passed(a.Name) = a.Value
+        Next
+        Dim residents As Table = Nothing, ps As Table = Nothing, count = 0
+        Dim client = If(tables.TryGetValue("RESIDENTS", residents), residents.Rows.FirstOrDefault(Function(r) Normal(Cell(r, "RESIDENT_ID")) = Normal(passed("RESIDENT_ID"))), Nothing)
+        If client IsNot Nothing AndAlso tables.TryGetValue("PS", ps) Then
+            For Each r In ps.Rows.Where(Function(x) Normal(Cell(x, "RESIDENT_ID")) = Normal(passed("RESIDENT_ID")) AndAlso TypeOf Cell(x, "PR_CLOSE") Is DBNull AndAlso
+                                                   (Normal(passed("PRIZ")) <> "1" OrElse TypeOf Cell(x, "D_CLOSE") Is DBNull))
+                For Each c In {"NAMER", "INN", "KPP", "OGRN", "DGR", "SUB", "REGION", "CITY", "PUNKT", "STREET", "HOUSE", "KORPUS", "OFFICE"}
+                    r(c) = Cell(client, c) : AddColumn(ps, c)
+                Next
+                count += 1
+            Next
+            Save()
+        End If
+        Dim res As New CallResult()
+        Dim rs As New ResultSet()
+        rs.Columns.Add("RC")
+        rs.Rows.Add(New Object() {0})
+        res.Sets.Add(rs)
+        res.Outputs("UCOUNT") = count
         Return res
     End Function
 

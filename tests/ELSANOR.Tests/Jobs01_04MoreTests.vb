@@ -172,6 +172,32 @@ Public Class Jobs01_04MoreTests
         Assert.Equal("R", saved("PR_REZ"))
     End Sub
 
+    ' 3.5 Карточка Клиента: «Перенести данные в принятые на учет УК» copies the client's requisites into its UK on
+    ' register; a UK taken off the register keeps its own.
+    <Fact>
+    Public Sub ClientCard_CopiesRequisitesIntoOpenUK()
+        Dim inn = "79" & New Random().Next(10000000, 99999999)
+        Dim id = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Реквизиты»", "@NAMER_FOR_LIST", "ООО «Реквизиты»",
+                        "@TYPE", "U", "@PR_REZ", "R", "@INN", inn, "@DGREG", New Date(2000, 1, 10))
+        Dim onRegister = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", id, "@N_PS", "1", "@INN", "0000000000")
+        Dim closed = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", id, "@N_PS", "2", "@INN", "0000000000", "@D_CLOSE", New Date(2024, 1, 1))
+        Dim texts As List(Of String) = Nothing
+        Dim main = MainWindow()
+        Try
+            Dim register = ClientsOn(main, id)
+            Using answers = New ModalAnswers With {.Yes = True}
+                answers.Answer(Of FrmRESIDENT)(Sub(f) f.buttonToOpenUK.PerformClick())
+                register.Edit()
+                texts = answers.Texts
+            End Using
+        Finally
+            CloseMainWindow()
+        End Try
+        Assert.Contains(texts, Function(t) t.Contains("Обновлено Учтенных контрактов (договоров): 1."))
+        Assert.Equal(inn, Rows(db.ConnectionString(), "PS_SELECT_BY_ID", "@PS_ID", onRegister).Rows(0)("INN"))
+        Assert.Equal("0000000000", Rows(db.ConnectionString(), "PS_SELECT_BY_ID", "@PS_ID", closed).Rows(0)("INN"))
+    End Sub
+
     ' 3.4 «Удалить» (toolbar) and «Удалить досье» (context menu) remove a client after the user's «Да».
     <Fact>
     Public Sub DeleteClient_AndDossier()
