@@ -9,6 +9,48 @@ Public Class Jobs15_ClientExchangeTests
         Me.db = db
     End Sub
 
+    ' 15.2 Обмен с ВК УВЭД → Приём информации от Клиента Банка: the client programme's file (data and schema, the bank's
+    ' register number and the client's INN as its namespace) is read, its client found by the INN and its documents
+    ' counted for loading.
+    <Fact>
+    Public Sub ReceiveFromClient_ReadsTheClientsFile()
+        Dim inn = "77" & New Random().Next(10000000, 99999999)
+        Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Участник ВЭД»", "@NAMER_FOR_LIST", "ООО «Участник ВЭД»", "@INN", inn)
+        Dim main = MainWindow()
+        Dim xml = Path.Combine(Path.GetTempPath(), "client_" & Guid.NewGuid().ToString("N") & ".oub")
+        Dim sent As New DataSet("SELNEZO") With {.Namespace = gBankRegNumber & inn}
+        Dim uk = sent.Tables.Add("U_PS")
+        uk.Columns.Add("N_PS")
+        uk.Rows.Add("1")
+        uk.Rows.Add("2")
+        Dim pd = sent.Tables.Add("U_SPR_CONFIRM_ALL")
+        pd.Columns.Add("N_GTD")
+        pd.Rows.Add("10702010/010124/0000001")
+        sent.WriteXml(xml)
+        sent.WriteXmlSchema(xml & ".s")
+        Dim counts As String = Nothing, client As String = Nothing, canLoad As Boolean
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmSELNEZO_IMPORT)(
+                Sub(f)
+                    f.tbNameXmlFile.Text = xml
+                    Run(f, "CheckXmlFile")
+                    counts = f.TxtCount_PS.Text & "/" & f.TxtCount_SPR_CONFIRM.Text
+                    client = f.cmbNameR.Text
+                    canLoad = f.btnLoad.Enabled
+                End Sub)
+                Run(main, "mnuImportFromClient_Click")
+                Assert.Empty(answers.Texts)
+            End Using
+        Finally
+            CloseMainWindow()
+            File.Delete(xml)
+            File.Delete(xml & ".s")
+        End Try
+        Assert.Equal("2/1", counts)
+        Assert.Equal("ООО «Участник ВЭД»", client)
+        Assert.True(canLoad)
+    End Sub
+
     ' 15.3 Обмен с ВК УВЭД → Что такое ВК УВЭД ?: the description beside the programme is handed to the system's
     ' viewer (here no program opens .doc files, so the «Открыть с помощью» choice follows); without it the user is
     ' told which file is missing.
