@@ -81,6 +81,7 @@ Public Class SqlStore
         SyncLock gate
             Dim res As New CallResult()
             If name = "RESIDENTS_MOVE_REKVIZIT_TO_UK" Then Return MoveRequisitesToUK(args)
+            If name = "EXPORT_TO_SELNEZO" OrElse name.EndsWith("_CHECK_BEFORE_EXPORT_TO_SELNEZO") Then Return ExportToClient(name, args)
             If CallFunction(name, args, res) Then Return res
             If name = "DOCUMENTS_CLOSE_OPEN" Then Return CloseOpenDocuments(args)
             Dim info As ProcInfo = Nothing
@@ -335,6 +336,43 @@ Public Class SqlStore
         rs.Rows.Add(New Object() {0})
         res.Sets.Add(rs)
         res.Outputs("UCOUNT") = count
+        Return res
+    End Function
+
+    ''' <summary>The tables handed to the client programme (ВК УВЭД), in the order of the result sets of EXPORT_TO_SELNEZO.</summary>
+    Private Shared ReadOnly ExportedToClient As String() = {"VER_DB", "PS", "SPR_CONFIRM", "SPR_VAL_OPR", "SPR_RUB", "OPLATA", "RAZRESH",
+        "DOGOVOR", "ZAIM", "KREDIT", "OBESPECH", "ISPOLNEN", "TRANSH", "GRAF_PLAT", "GRAF_VOZVR", "PS_IZMEN_ZADOL", "PS_MOD", "PS_PEREVOD",
+        "OPLATA_VBK", "SPR_CONFIRM_VBK", "PS_THIRD_PARTY", "STAT_ASVKB_ALL", "STAT_ASVKB_PS", "PS_DELETED", "SPR_CONFIRM_DELETED",
+        "SPR_VAL_OPR_DELETED", "SPR_RUB_DELETED", "OPLATA_DELETED", "RAZRESH_DELETED", "DOGOVOR_DELETED", "ZAIM_DELETED", "KREDIT_DELETED",
+        "OBESPECH_DELETED", "ISPOLNEN_DELETED", "TRANSH_DELETED", "GRAF_PLAT_DELETED", "GRAF_VOZVR_DELETED", "PS_IZMEN_ZADOL_DELETED",
+        "PS_MOD_DELETED", "PS_PEREVOD_DELETED", "OPLATA_VBK_DELETED", "SPR_CONFIRM_VBK_DELETED", "PS_THIRD_PARTY_DELETED", "DOGOVOR_IN_PART",
+        "PS_IV_I", "PS_IV_II", "PS_IV_I_VBK", "PS_IV_II_VBK", "GTD_ERRORS"}
+
+    ''' <summary>EXPORT_TO_SELNEZO: one result set per exported table, the client's rows of it (of the one UK when @PS_ID
+    ''' is given), with the columns of its line in procedures.tsv besides its own; tables kept nowhere here (the
+    ''' version, the statistics, the deleted rows) are empty. The checks before it (*_CHECK_BEFORE_EXPORT_TO_SELNEZO)
+    ''' list the conflicting UK; none are kept here, so their lists are empty.</summary>
+    Private Function ExportToClient(name As String, args As List(Of SqlArg)) As CallResult
+        Dim passed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+        For Each a In args
+            passed(a.Name) = a.Value
+        Next
+        Dim info As ProcInfo = Nothing
+        procs.TryGetValue(name, info)
+        Dim named = If(info IsNot Nothing AndAlso info.Sets.Count > 0, info.Sets(0), New List(Of String))
+        Dim res As New CallResult()
+        For Each tableName In If(name = "EXPORT_TO_SELNEZO", ExportedToClient, {""})
+            Dim t As Table = Nothing
+            If Not tables.TryGetValue(tableName, t) Then t = New Table()
+            Dim rs As New ResultSet()
+            rs.Columns.AddRange(named.Concat(t.Columns.Where(Function(c) Not named.Contains(c, StringComparer.OrdinalIgnoreCase))))
+            If rs.Columns.Count = 0 Then rs.Columns.Add("RC")
+            For Each r In t.Rows.Where(Function(x) Normal(Cell(x, "RESIDENT_ID")) = Normal(passed("RESIDENT_ID")) AndAlso
+                                           (Not passed.ContainsKey("PS_ID") OrElse TypeOf passed("PS_ID") Is DBNull OrElse Normal(Cell(x, "PS_ID")) = Normal(passed("PS_ID"))))
+                rs.Rows.Add(rs.Columns.Select(Function(c) Cell(r, c)).ToArray())
+            Next
+            res.Sets.Add(rs)
+        Next
         Return res
     End Function
 

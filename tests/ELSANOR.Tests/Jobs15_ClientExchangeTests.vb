@@ -9,6 +9,46 @@ Public Class Jobs15_ClientExchangeTests
         Me.db = db
     End Sub
 
+    ' 15.1 Обмен с ВК УВЭД → Передача информации Клиенту Банка: everything of the chosen client is written to one file
+    ' for the client programme (data and schema, named after the bank and the client's INN), with its protocol.
+    <Fact>
+    Public Sub SendToClient_WritesTheExchangeFile()
+        Dim inn = "77" & New Random().Next(10000000, 99999999)
+        Dim id = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Получатель»", "@NAMER_FOR_LIST", "ООО «Получатель»", "@INN", inn)
+        Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", id, "@N_PS", "24010001/1481/0000/2/1")
+        Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", id + 1000, "@N_PS", "24010002/1481/0000/2/1")
+        Dim folder = Path.Combine(Path.GetTempPath(), "selnezo_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Dim main = MainWindow()
+        Try
+            ShowMain(main)
+            Using answers = New ModalAnswers With {.Yes = True}
+                answers.Answer(Of FrmSELNEZO_EXPORT)(
+                    Sub(f)
+                        f.cmbResidents.SelectedValue = id
+                        f.tbPath.Text = folder & "/"
+                        f.tbPathProtocol.Text = folder & "/"
+                        f.btnSend.PerformClick()
+                    End Sub)
+                Run(main, "mnuExportToClient_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Файлы для передачи сформированы"))
+            End Using
+        Finally
+            CloseMainWindow()
+        End Try
+        Try
+            Dim sent = Directory.GetFiles(folder, "*_" & inn & "_*.obu").Single()
+            Dim received As New DataSet()
+            received.ReadXmlSchema(sent & ".s")
+            received.ReadXml(sent)
+            Assert.Equal(gBankRegNumber & inn, received.Namespace)
+            Assert.Equal({"24010001/1481/0000/2/1"}, received.Tables("PS").Rows.Cast(Of DataRow).Select(Function(r) r("N_PS").ToString()).ToArray())
+            Assert.Single(Directory.GetFiles(folder, "*.TXT"))
+        Finally
+            Directory.Delete(folder, True)
+        End Try
+    End Sub
+
     ' 15.2 Обмен с ВК УВЭД → Приём информации от Клиента Банка: the client programme's file (data and schema, the bank's
     ' register number and the client's INN as its namespace) is read, its client found by the INN and its documents
     ' counted for loading.
