@@ -4586,6 +4586,14 @@ Partial Module Common
 			gExpUKEP = "SIG"
 		End If
 
+		' Раскладки колонок списков: описания колонок и пользовательские настройки из секции GRID
+		MakeTSForGridFrm321P_MONITOR()
+		MakeTSForGridFrm321P_NOTSEND()
+		MakeTSForGridFrm321P_SEND()
+		MakeTSForGridFrmDOGOVOR_OPLATA()
+		MakeTSForGridFrm665CalcAmountPrevMonth()
+		MakeTSForGridFrm664CalcAmountPrevMonth()
+
 
 		' This keeps the normal path from falling into ErrRead. Without it, every successful load
 		' would beep, show the error and return 16.

@@ -246,6 +246,36 @@ Public Class Jobs01_04MoreTests
         Assert.False(IsDBNull(row("D_AUTHORISE")))
     End Sub
 
+    ' 4.8 Контракт: «Изменить пользовательскую настройку» of the payments list: a column moved to the hidden ones is
+    ' hidden in the user layout the list then shows; «По умолчанию» in the same dialog brings the default back.
+    <Fact>
+    Public Sub GridLayout_HidesAColumnInTheUserLayout()
+        ReadBCCASSET()
+        Using jobs As New DocumentJobs(db)
+            jobs.Insert("DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", jobs.ResidentID, "@DOG_NPP", 1, "@LAST_DOG_NPP", 1, "@IS_CONTRACT", 1,
+                        "@VID_KONTR", "1", "@N_KONTR", "К-48", "@D_KONTR", New Date(2024, 1, 10), "@KVALK", "840", "@SUMK", 1000D)
+            Dim register = jobs.Open(Of FrmMDI_DOGOVOR)(MDI.MDIForm.Dogovor)
+            Dim hidden As String = Nothing, widthAfter As Integer = -1, restored As Integer = -1
+            Using answers = New ModalAnswers().
+                Answer(Of FrmDOGOVOR_Contract)(Sub(f) Run(f, "MnuTunGrid_ModOplata_Click")).
+                Answer(Of FrmTSGridsTuning)(
+                    Sub(f)
+                        f.LstBVisible.SelectedIndex = 0
+                        hidden = CStr(f.CBVisible.Items(0))
+                        f.btnLeft.PerformClick()
+                        f.btnSave.PerformClick()
+                        widthAfter = gGridFrmDOGOVOR_OPLATA.Single(Function(g) g.MappingName = hidden).Width_User
+                        f.btnDefault.PerformClick()
+                        restored = gGridFrmDOGOVOR_OPLATA.Single(Function(g) g.MappingName = hidden).Width_User
+                    End Sub)
+                register.Edit()
+            End Using
+            Assert.NotNull(hidden)
+            Assert.Equal(0, widthAfter)
+            Assert.True(restored > 0)
+        End Using
+    End Sub
+
     ' 4.7 «Фильтр» on the actions toolbar drops down the register's own filter menu; a filter chosen there
     ' reloads the register under its name.
     <Fact>
