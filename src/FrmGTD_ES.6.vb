@@ -34,7 +34,7 @@ Partial Class FrmGTD_ES
     End Sub
 
     ''' <summary>
-    ''' Приём ЭС: each chosen ES file is saved (Save_ES) and gets its receipt (MakeXML_KVIT_ES) in
+    ''' Приём ЭС: each chosen ES file is checked afresh and saved (Save_ES) and gets its receipt (MakeXML_KVIT_ES) in
     ''' the receipts folder (or its new subfolder); with chkMoveES the file is moved into the named
     ''' subfolder of the ES folder. The protocol lists what was taken and what was not.
     ''' </summary>
@@ -72,6 +72,7 @@ Partial Class FrmGTD_ES
             Dim pRESIDENT_ID As Integer = 0
             Dim pPS_ID As Integer = 0
             Dim KvitName As String = ""
+            ReDim arError(-1)
             If Save_ES(sFileName, iRow, ES, strBAD, strOKInfo, pRESIDENT_ID, pPS_ID, PR1_DU_ES, ErrAddPD) Then
                 If MakeXML_KVIT_ES(sPathToKVIT, sFileName, iRow, ErrES, OkES, strOK, strBAD, strOKInfo, pRESIDENT_ID, pPS_ID, KvitName) Then
                     If chkMoveES.Checked And tbNewDirectoryForES.Text.Trim.Length > 0 Then

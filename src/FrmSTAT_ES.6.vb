@@ -72,6 +72,7 @@ Partial Class FrmSTAT_ES
             Dim pRESIDENT_ID As Integer = 0
             Dim pPS_ID As Integer = 0
             Dim KvitName As String = ""
+            ReDim arError(-1)
             If Save_ES(sFileName, iRow, ES, strBAD, strOKInfo, pRESIDENT_ID, pPS_ID, ErrAddPD) Then
                 If MakeXML_KVIT_ES(sPathToKVIT, sFileName, iRow, ErrES, OkES, strOK, strBAD, strOKInfo, pRESIDENT_ID, pPS_ID, KvitName) Then
                     If chkMoveES.Checked And tbNewDirectoryForES.Text.Trim.Length > 0 Then

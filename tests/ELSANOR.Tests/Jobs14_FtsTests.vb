@@ -1,0 +1,131 @@
+' Group 14 of notes/jobs.md: exchange with FTS / FNS, through the main window's own menu handlers and the forms they
+' open (14.5 and 14.13 are in Jobs13_ExchangeTests.vb).
+Imports System.IO
+Imports System.Reflection
+
+<Collection("Database")>
+Public Class Jobs14_FtsTests
+    Private ReadOnly db As DatabaseFixture
+
+    Public Sub New(db As DatabaseFixture)
+        Me.db = db
+    End Sub
+
+    ''' <summary>A fresh folder under the temp folder.</summary>
+    Private Shared Function NewFolder(prefix As String) As String
+        Return Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), prefix & Guid.NewGuid().ToString("N"))).FullName
+    End Function
+
+    ''' <summary>
+    ''' The signed-in bank's registration number as the FTS messages address it (number/branch); returns the one it
+    ''' replaces. The seed bank has the head office's bare number.
+    ''' </summary>
+    Private Shared Function SetBankRegNumber(value As String) As String
+        Dim old = Common.gBankRegNumber
+        Dim session = GetType(BCCAS.Bank).Assembly.GetType("BCCAS.Session")
+        Dim bank = session.GetField("Bank", BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Static).GetValue(Nothing)
+        Dim values = DirectCast(GetType(BCCAS.Bank).GetField("_values", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(bank), Dictionary(Of String, String))
+        values("REGNB") = value
+        Return old
+    End Function
+
+    ''' <summary>A code of a reference list the FTS messages are checked against (procedure LIST_SELECT_NAME).</summary>
+    Private Sub SeedCode(list As String, kod As String)
+        If Rows(db.ConnectionString(), list & "_SELECT_NAME", "@KOD", kod).Rows.Count = 0 Then
+            Using con As New SqlClient.SqlConnection(db.ConnectionString())
+                con.Open()
+                Dim cmd As New SqlClient.SqlCommand(list & "_INSERT", con) With {.CommandType = CommandType.StoredProcedure}
+                cmd.Parameters.AddWithValue("@KOD", kod)
+                cmd.Parameters.AddWithValue("@NAME", list & " " & kod)
+                cmd.ExecuteNonQuery()
+            End Using
+        End If
+    End Sub
+
+    ''' <summary>An ES of 1459-П about one DT, named and laid out as FTS sends it (ESDT_BNK).</summary>
+    Private Shared Function GtdEs(folder As String, nEs As Long, regn As String, nPc As String, inn As String) As String
+        Dim today = Date.Today
+        Dim nd = "10702070/" & today.AddDays(-3).ToString("ddMMyy") & "/" & (nEs Mod 10000000).ToString("0000000")
+        Dim name = "DT" & nd.Replace("/", "_") & "_B_" & regn & "_0000_" & today.ToString("yy") & nEs.ToString("0000000000") & ".xml"
+        Dim d = Function(x As Date) x.ToString("dd'/'MM'/'yyyy")
+        Dim xml = "<?xml version=""1.0"" encoding=""windows-1251""?>" & vbCrLf &
+            "<?xml-stylesheet type=""text/xsl"" href=""esdt_bnk.xsl""?>" & vbCrLf &
+            "<ESDT_BNK><N_ESDT>" & nEs & "</N_ESDT><D_ESDT>" & d(today) & "</D_ESDT><TIME_ESDT>10:00:00</TIME_ESDT>" &
+            "<RCP_ESDT_REGN_B>" & regn & "</RCP_ESDT_REGN_B><RCP_ESDT_FIL_B>0000</RCP_ESDT_FIL_B><NFILE_ESDT>" & name & "</NFILE_ESDT>" &
+            "<ND>" & nd & "</ND><N_PC>" & nPc & "</N_PC><G011>ИМ</G011><G0121>40</G0121><G07/><G090/><G091>" & inn & "</G091><G097/><G092/>" &
+            "<G221>USD</G221><G222>1000.00</G222><G28221>010</G28221><G28212/><GD0>10</GD0><GD1>" & d(today.AddDays(-3)) & "</GD1><DEL_ND/>" &
+            "<DMODIFY>" & d(today.AddDays(-2)) & "</DMODIFY><TMODIFY>09:00:00</TMODIFY><OPER>Таможенник</OPER><TEL_OPER>100</TEL_OPER>" &
+            "<G40></G40><G44><G44_REC><G441>01011</G441><G442>K-1</G442><G443>" & d(today.AddDays(-30)) & "</G443></G44_REC></G44></ESDT_BNK>"
+        File.WriteAllText(Path.Combine(folder, name), xml, Text.Encoding.Default)
+        Return name
+    End Function
+
+    ' 14.1 Приём ЭС из ФТС России о декларациях на товары: the form lists the ES of its folder, takes the chosen ones
+    ' (the DT, its goods and the errors found go to the database), writes a receipt for each into the receipts
+    ' folder, and keeps a protocol. An ES addressed to another bank gets its error in the receipt; the next ES is
+    ' checked afresh.
+    <Fact>
+    Public Sub GtdEs_TakesTheMessagesAndWritesTheirReceipts()
+        ReadBCCASSET()
+        Dim oldRegn = SetBankRegNumber("1000/0000")
+        Dim esDir = NewFolder("esdt_"), kvitDir = NewFolder("kvit_"), protocols = NewFolder("prot_")
+        Dim nEs = CLng(Date.Now.Ticks Mod 1000000000L) * 10
+        Dim nPc = "2401" & (nEs Mod 9000 + 1000) & "/1000/0000/2/1"
+        Dim inn = "7701234567"
+        Dim resident = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Импортёр»", "@NAMER_FOR_LIST", "ООО «Импортёр»")
+        Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", resident, "@N_PS", nPc, "@PS_INN", inn)
+        SeedCode("VID_TYPES_SDELKI", "010")
+        SeedCode("VID_GTD_RESULT", "10")
+        Dim foreign = GtdEs(esDir, nEs, "2000", nPc, inn)
+        Dim ours = GtdEs(esDir, nEs + 1, "1000", nPc, inn)
+        Dim listed As New List(Of String)
+        Dim main = MainWindow()
+        Dim kept = {Common.gPathFromFTS_1459PP_EM, Common.gPathToFTS_1459PP_KVIT, Common.gPathProtokol}
+        Common.gPathFromFTS_1459PP_EM = esDir
+        Common.gPathToFTS_1459PP_KVIT = kvitDir
+        Common.gPathProtokol = protocols
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmGTD_ES)(
+                Sub(f)
+                    Assert.Equal(esDir, f.tbPathToEM.Text)
+                    Assert.Equal(kvitDir, f.tbPathToKVIT.Text)
+                    For Each r As DataGridViewRow In f.GridDoc.Rows
+                        listed.Add(CStr(r.Cells("FileName").Value))
+                    Next
+                    f.GridDoc.ChooseAllRows(True)
+                    f.btnSaveES.PerformClick()
+                End Sub)
+                Run(main, "MnuGTD_ES_Click")
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathFromFTS_1459PP_EM = kept(0)
+            Common.gPathToFTS_1459PP_KVIT = kept(1)
+            Common.gPathProtokol = kept(2)
+            SetBankRegNumber(oldRegn)
+        End Try
+        Assert.Equal({foreign, ours}, listed.ToArray())
+
+        Dim details = Rows(db.ConnectionString(), "GTD_ARJ_FTS_DETAILS_SELECT").Rows.Cast(Of DataRow)
+        Dim ourRow = details.Single(Function(r) CStr(r("NFILE_ESDT")) = ours)
+        Dim foreignRow = details.Single(Function(r) CStr(r("NFILE_ESDT")) = foreign)
+        Assert.Equal(nPc, CStr(ourRow("N_PC")))
+        ' The DT of the right bank's ES is stored; the other's errors are kept instead.
+        Assert.Equal(New String() {}, Rows(db.ConnectionString(), "GTD_ES_ERROR_SELECT", "@GTD_ARJ_FTS_DETAILS_ID", ourRow("GTD_ARJ_FTS_DETAILS_ID")).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("KOD"))).ToArray())
+        Assert.Contains(Rows(db.ConnectionString(), "GTD_SELECT").Rows.Cast(Of DataRow), Function(r) CStr(r("GTD_ARJ_FTS_DETAILS_ID")) = CStr(ourRow("GTD_ARJ_FTS_DETAILS_ID")))
+        Assert.Equal({"17"}, Rows(db.ConnectionString(), "GTD_ES_ERROR_SELECT", "@GTD_ARJ_FTS_DETAILS_ID", foreignRow("GTD_ARJ_FTS_DETAILS_ID")).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("KOD"))).ToArray())
+
+        ' Each ES has its receipt in the receipts folder, stored with it; the error is named in the other's receipt.
+        For Each row In {ourRow, foreignRow}
+            Dim kvit = Path.Combine(kvitDir, CStr(Rows(db.ConnectionString(), "GTD_ARJ_FTS_DETAILS_SELECT", "@NFILE_ESDT", row("NFILE_ESDT")).Rows(0)("KVIT_FILENAME")))
+            Dim body = File.ReadAllText(kvit, Text.Encoding.Default)
+            Assert.Contains("<NFILE_ESDT>" & CStr(row("NFILE_ESDT")) & "</NFILE_ESDT>", body)
+            Assert.Equal(row Is foreignRow, body.Contains("<KOD_ERR_ESDT>017</KOD_ERR_ESDT>"))
+            Assert.Equal(row Is ourRow, Not body.Contains("<ERRORS_ESDT"))
+        Next
+        Dim protocol = File.ReadAllText(Directory.GetFiles(protocols).Single(), Text.Encoding.Default)
+        Assert.Contains(esDir, protocol)
+        Assert.Contains("Всего обработано ЭС    - 2", protocol)
+    End Sub
+
+End Class
