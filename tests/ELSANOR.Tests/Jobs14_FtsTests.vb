@@ -60,6 +60,25 @@ Public Class Jobs14_FtsTests
         Return name
     End Function
 
+    ''' <summary>An ES of 347-П about one statistical form, named and laid out as FTS sends it (ESSF_BNK).</summary>
+    Private Shared Function StatEs(folder As String, nEs As Long, regn As String, nPc As String) As String
+        Dim today = Date.Today
+        Dim regnum = "10702070/" & today.AddDays(-3).ToString("ddMMyy") & "/" & (nEs Mod 10000000).ToString("0000000")
+        Dim name = "SF" & regnum.Replace("/", "_") & "_B_" & regn & "_0000_" & today.ToString("yy") & nEs.ToString("0000000000") & ".xml"
+        Dim d = Function(x As Date) x.ToString("dd'/'MM'/'yyyy")
+        Dim xml = "<?xml version=""1.0"" encoding=""windows-1251""?>" & vbCrLf &
+            "<?xml-stylesheet type=""text/xsl"" href=""essf_bnk.xsl""?>" & vbCrLf &
+            "<ESSF_BNK><N_ESSF>" & nEs & "</N_ESSF><D_ESSF>" & d(today) & "</D_ESSF><TIME_ESSF>10:00:00</TIME_ESSF>" &
+            "<RCP_ESSF_REGN_B>" & regn & "</RCP_ESSF_REGN_B><RCP_ESSF_FIL_B>0000</RCP_ESSF_FIL_B><NFILE_ESSF>" & name & "</NFILE_ESSF>" &
+            "<REGNUM>" & regnum & "</REGNUM><REGNUM_CANCEL/><N_PC>" & nPc & "</N_PC><G04>ЭК</G04><G03_OGRN/><G03_INN>7701234567</G03_INN>" &
+            "<G03_KPP>770101001</G03_KPP><G03_NAM>ООО «Экспортёр»</G03_NAM><G07_KOD>USD</G07_KOD><G07_STOIM>500.00</G07_STOIM>" &
+            "<G06_KOD>276</G06_KOD><G08_KOD>643</G08_KOD><DATE_O>" & today.AddMonths(-1).ToString("MM'/'yyyy") & "</DATE_O><DATE_CANCEL/><DEL_SF/>" &
+            "<UPD_SF>" & d(today.AddDays(-1)) & " 09:00:00</UPD_SF><OPER>Таможенник</OPER><TEL_OPER>100</TEL_OPER>" &
+            "<G10><G10_REC><G10_NAMD>Контракт</G10_NAMD><G10_NUMD>K-1</G10_NUMD><G10_DATD>" & d(today.AddDays(-30)) & "</G10_DATD></G10_REC></G10></ESSF_BNK>"
+        File.WriteAllText(Path.Combine(folder, name), xml, Text.Encoding.Default)
+        Return name
+    End Function
+
     ' 14.1 Приём ЭС из ФТС России о декларациях на товары: the form lists the ES of its folder, takes the chosen ones
     ' (the DT, its goods and the errors found go to the database), writes a receipt for each into the receipts
     ' folder, and keeps a protocol. An ES addressed to another bank gets its error in the receipt; the next ES is
@@ -122,6 +141,66 @@ Public Class Jobs14_FtsTests
             Assert.Contains("<NFILE_ESDT>" & CStr(row("NFILE_ESDT")) & "</NFILE_ESDT>", body)
             Assert.Equal(row Is foreignRow, body.Contains("<KOD_ERR_ESDT>017</KOD_ERR_ESDT>"))
             Assert.Equal(row Is ourRow, Not body.Contains("<ERRORS_ESDT"))
+        Next
+        Dim protocol = File.ReadAllText(Directory.GetFiles(protocols).Single(), Text.Encoding.Default)
+        Assert.Contains(esDir, protocol)
+        Assert.Contains("Всего обработано ЭС    - 2", protocol)
+    End Sub
+
+    ' 14.7 Приём ЭС из ФТС России о статистических формах: as 14.1 for the statistical forms.
+    <Fact>
+    Public Sub StatEs_TakesTheMessagesAndWritesTheirReceipts()
+        ReadBCCASSET()
+        Dim oldRegn = SetBankRegNumber("1000/0000")
+        Dim esDir = NewFolder("essf_"), kvitDir = NewFolder("kvit_"), protocols = NewFolder("prot_")
+        Dim nEs = CLng(Date.Now.Ticks Mod 1000000000L) * 10
+        Dim nPc = "2402" & (nEs Mod 9000 + 1000) & "/1000/0000/1/1"
+        Dim resident = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Экспортёр»", "@NAMER_FOR_LIST", "ООО «Экспортёр»")
+        Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", resident, "@N_PS", nPc)
+        Dim foreign = StatEs(esDir, nEs, "2000", nPc)
+        Dim ours = StatEs(esDir, nEs + 1, "1000", nPc)
+        Dim listed As New List(Of String)
+        Dim main = MainWindow()
+        Dim kept = {Common.gPathFromFTS_347PP_EM, Common.gPathToFTS_347PP_KVIT, Common.gPathProtokol}
+        Common.gPathFromFTS_347PP_EM = esDir
+        Common.gPathToFTS_347PP_KVIT = kvitDir
+        Common.gPathProtokol = protocols
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmSTAT_ES)(
+                Sub(f)
+                    Assert.Equal(esDir, f.tbPathToEM.Text)
+                    Assert.Equal(kvitDir, f.tbPathToKVIT.Text)
+                    For Each r As DataGridViewRow In f.GridDoc.Rows
+                        listed.Add(CStr(r.Cells("FileName").Value))
+                    Next
+                    f.GridDoc.ChooseAllRows(True)
+                    f.btnSaveES.PerformClick()
+                End Sub)
+                Run(main, "MnuSTAT_ES_Click")
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathFromFTS_347PP_EM = kept(0)
+            Common.gPathToFTS_347PP_KVIT = kept(1)
+            Common.gPathProtokol = kept(2)
+            SetBankRegNumber(oldRegn)
+        End Try
+        Assert.Equal({foreign, ours}, listed.ToArray())
+
+        Dim details = Rows(db.ConnectionString(), "STAT_ARJ_FTS_DETAILS_SELECT").Rows.Cast(Of DataRow)
+        Dim ourRow = details.Single(Function(r) CStr(r("NFILE_ESSF")) = ours)
+        Dim foreignRow = details.Single(Function(r) CStr(r("NFILE_ESSF")) = foreign)
+        Assert.Equal(New String() {}, Rows(db.ConnectionString(), "STAT_ES_ERROR_SELECT", "@STAT_ARJ_FTS_DETAILS_ID", ourRow("STAT_ARJ_FTS_DETAILS_ID")).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("KOD"))).ToArray())
+        Assert.Equal({"16"}, Rows(db.ConnectionString(), "STAT_ES_ERROR_SELECT", "@STAT_ARJ_FTS_DETAILS_ID", foreignRow("STAT_ARJ_FTS_DETAILS_ID")).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("KOD"))).ToArray())
+        ' The statistical form of the right bank's ES is stored.
+        Assert.Contains(Rows(db.ConnectionString(), "STAT_SELECT").Rows.Cast(Of DataRow), Function(r) CStr(r("STAT_ARJ_FTS_DETAILS_ID")) = CStr(ourRow("STAT_ARJ_FTS_DETAILS_ID")) AndAlso CStr(r("N_PC")) = nPc)
+
+        For Each row In {ourRow, foreignRow}
+            Dim kvit = Path.Combine(kvitDir, CStr(Rows(db.ConnectionString(), "STAT_ARJ_FTS_DETAILS_SELECT", "@NFILE_ESSF", row("NFILE_ESSF")).Rows(0)("KVIT_FILENAME")))
+            Dim body = File.ReadAllText(kvit, Text.Encoding.Default)
+            Assert.Contains("<NFILE_ESSF>" & CStr(row("NFILE_ESSF")) & "</NFILE_ESSF>", body)
+            Assert.Equal(row Is foreignRow, body.Contains("<KOD_ERR_ESSF>016</KOD_ERR_ESSF>"))
+            Assert.Equal(row Is ourRow, Not body.Contains("<ERRORS_ESSF"))
         Next
         Dim protocol = File.ReadAllText(Directory.GetFiles(protocols).Single(), Text.Encoding.Default)
         Assert.Contains(esDir, protocol)
