@@ -80,14 +80,14 @@ Public Class Jobs14_FtsTests
     End Function
 
     ' 14.1 Приём ЭС из ФТС России о декларациях на товары: the form lists the ES of its folder, takes the chosen ones
-    ' (the DT, its goods and the errors found go to the database), writes a receipt for each into the receipts
-    ' folder, and keeps a protocol. An ES addressed to another bank gets its error in the receipt; the next ES is
+    ' (the DT and the errors found go to the database), writes a receipt for each into the receipts folder chosen,
+    ' and keeps a protocol. An ES addressed to another bank gets its error in the receipt; the next ES is
     ' checked afresh.
     <Fact>
     Public Sub GtdEs_TakesTheMessagesAndWritesTheirReceipts()
         ReadBCCASSET()
         Dim oldRegn = SetBankRegNumber("1000/0000")
-        Dim esDir = NewFolder("esdt_"), kvitDir = NewFolder("kvit_"), protocols = NewFolder("prot_")
+        Dim esDir = NewFolder("esdt_"), kvitDir = NewFolder("kvit_"), chosenDir = NewFolder("kvit_"), protocols = NewFolder("prot_")
         Dim nEs = CLng(Date.Now.Ticks Mod 1000000000L) * 10
         Dim nPc = "2401" & (nEs Mod 9000 + 1000) & "/1000/0000/2/1"
         Dim inn = "7701234567"
@@ -111,9 +111,18 @@ Public Class Jobs14_FtsTests
                     For Each r As DataGridViewRow In f.GridDoc.Rows
                         listed.Add(CStr(r.Cells("FileName").Value))
                     Next
+                    ' An error receipt for an archive can be asked for once the archive is named.
+                    Assert.False(f.btnMakeErrKvitARJ.Enabled)
+                    f.tbARJName.Text = Path.Combine(esDir, "ESDT_1000_0000_000001.ARJ")
+                    Assert.True(f.btnMakeErrKvitARJ.Enabled)
+                    ' The receipts folder is chosen anew (the folder dialog opens at the saved one).
+                    Common.gPathToFTS_1459PP_KVIT = chosenDir
+                    f.BtnFolderBrowserKVIT.PerformClick()
+                    Assert.Equal(chosenDir, f.tbPathToKVIT.Text)
                     f.GridDoc.ChooseAllRows(True)
                     f.btnSaveES.PerformClick()
                 End Sub)
+                answers.Yes = True
                 Run(main, "MnuGTD_ES_Click")
             End Using
         Finally
@@ -136,7 +145,7 @@ Public Class Jobs14_FtsTests
 
         ' Each ES has its receipt in the receipts folder, stored with it; the error is named in the other's receipt.
         For Each row In {ourRow, foreignRow}
-            Dim kvit = Path.Combine(kvitDir, CStr(Rows(db.ConnectionString(), "GTD_ARJ_FTS_DETAILS_SELECT", "@NFILE_ESDT", row("NFILE_ESDT")).Rows(0)("KVIT_FILENAME")))
+            Dim kvit = Path.Combine(chosenDir, CStr(Rows(db.ConnectionString(), "GTD_ARJ_FTS_DETAILS_SELECT", "@NFILE_ESDT", row("NFILE_ESDT")).Rows(0)("KVIT_FILENAME")))
             Dim body = File.ReadAllText(kvit, Text.Encoding.Default)
             Assert.Contains("<NFILE_ESDT>" & CStr(row("NFILE_ESDT")) & "</NFILE_ESDT>", body)
             Assert.Equal(row Is foreignRow, body.Contains("<KOD_ERR_ESDT>017</KOD_ERR_ESDT>"))
@@ -173,6 +182,10 @@ Public Class Jobs14_FtsTests
                     For Each r As DataGridViewRow In f.GridDoc.Rows
                         listed.Add(CStr(r.Cells("FileName").Value))
                     Next
+                    ' An error receipt for an archive can be asked for once the archive is named.
+                    Assert.False(f.btnMakeErrKvitARJ.Enabled)
+                    f.tbARJName.Text = Path.Combine(esDir, "ESDT_1000_0000_000001.ARJ")
+                    Assert.True(f.btnMakeErrKvitARJ.Enabled)
                     f.GridDoc.ChooseAllRows(True)
                     f.btnSaveES.PerformClick()
                 End Sub)
