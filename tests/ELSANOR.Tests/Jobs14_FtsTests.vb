@@ -220,4 +220,63 @@ Public Class Jobs14_FtsTests
         Assert.Contains("Всего обработано ЭС    - 2", protocol)
     End Sub
 
+    ''' <summary>
+    ''' The list of corrective declarations (or statistical forms) the menu opens, for the client and UK chosen, shown
+    ''' in the window; what the report viewer shows.
+    ''' </summary>
+    Private Function CorrectiveList(menu As String, client As String, nPs As String) As String
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmOTCHET_KOR_DT)(
+                Sub(f)
+                    f.cmbResidents.SelectedIndex = f.cmbResidents.Items.IndexOf(client)
+                    f.cmbPS.SelectedIndex = f.cmbPS.Items.IndexOf(nPs)
+                    f.RadioBtnPrintWindow.Checked = True
+                    f.btnPrint.PerformClick()
+                End Sub)
+                Run(main, menu)
+            End Using
+            Dim viewer = DirectCast(GetType(FrmReportViewer).GetField("Viewer", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), Control)
+            Return If(viewer.Controls.Count = 0, "", viewer.Controls(0).Text)
+        Finally
+            For Each f In Application.OpenForms.Cast(Of Form).ToList()
+                If TypeOf f Is FrmReportViewer Then f.Dispose()
+            Next
+            CloseMainWindow()
+        End Try
+    End Function
+
+    ''' <summary>A client with one UK and one corrected PD of the given document number; the UK's number.</summary>
+    Private Function ClientWithCorrectedPd(client As String, nGtd As String) As String
+        Dim id = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", client, "@NAMER_FOR_LIST", client)
+        Dim nPs = "2403" & (id Mod 9000 + 1000) & "/1000/0000/2/1"
+        Dim ps = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", id, "@N_PS", nPs)
+        Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@RC", "@RESIDENT_ID", id, "@PS_ID", ps, "@N_GTD", nGtd, "@KODD", "01_3")
+        Return nPs
+    End Function
+
+    ' 14.6 Список корректирующих деклараций на товары: the corrected DT of the client and UK chosen reach the report.
+    <Fact>
+    Public Sub CorrectiveDeclarations_ListsThoseOfTheChosenUK()
+        ReadBCCASSET()
+        Dim tag = Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim nPs = ClientWithCorrectedPd("ООО «КДТ " & tag & "»", "10702030/010224/" & tag & "1")
+        ClientWithCorrectedPd("ООО «Другой " & tag & "»", "10702030/010224/" & tag & "2")
+        Dim shown = CorrectiveList("mnuKDT_REPORTfromFTSMnu_Click", "ООО «КДТ " & tag & "»", nPs)
+        Assert.Contains("SPR_CONFIRM_SELECT_KOR_GTD", shown)
+        Assert.Contains("10702030/010224/" & tag & "1", shown)
+        Assert.DoesNotContain("10702030/010224/" & tag & "2", shown)
+    End Sub
+
+    ' 14.10 Список корректирующих статистических форм: the same for the statistical forms.
+    <Fact>
+    Public Sub CorrectiveStatisticalForms_ListsThoseOfTheChosenUK()
+        ReadBCCASSET()
+        Dim tag = Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim nPs = ClientWithCorrectedPd("ООО «КСФ " & tag & "»", "10702030/010224/" & tag & "3")
+        Dim shown = CorrectiveList("mnuKSF_REPORTfromFTSMnu_Click", "ООО «КСФ " & tag & "»", nPs)
+        Assert.Contains("SPR_CONFIRM_SELECT_KOR_STAT", shown)
+        Assert.Contains("10702030/010224/" & tag & "3", shown)
+    End Sub
+
 End Class
