@@ -279,4 +279,41 @@ Public Class Jobs14_FtsTests
         Assert.Contains("10702030/010224/" & tag & "3", shown)
     End Sub
 
+    ' 14.4 Приём уведомлений о принятии (непринятии) архивных файлов: the FTS notices of the folder are listed with
+    ' their status; a notice taken marks its archive in the journal and is moved into the dated subfolder.
+    <Fact>
+    Public Sub GtdArchiveNotices_MarkTheArchiveAccepted()
+        ReadBCCASSET()
+        Dim uvDir = NewFolder("uved_")
+        Dim arj = "KESDT_1000_0000_" & Date.Today.ToString("yyyyMMdd") & "_" & (Date.Now.Ticks Mod 900 + 100)
+        Dim id = Insert(db.ConnectionString(), "GTD_ARJ_BANK_INSERT", "@GTD_ARJ_BANK_ID", "@ARJFILENAME", arj & ".arj", "@NUM_F", 1, "@DATE_F", Date.Today)
+        Dim notice = "UV" & arj & ".xml"
+        File.WriteAllText(Path.Combine(uvDir, notice), "Архивный файл " & arj & ".arj" & vbCrLf & "Результат: принят" & vbCrLf, Text.Encoding.GetEncoding(1251))
+        Dim status As String = Nothing
+        Dim main = MainWindow()
+        Dim kept = Common.gPathFromFTS_1459PP_UVED
+        Common.gPathFromFTS_1459PP_UVED = uvDir
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmGTD_ARJ_KVITOK)(
+                Sub(f)
+                    Dim row = f.GridDoc.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("FileName").Value) = notice)
+                    status = CStr(row.Cells("STATUS_CHECK").Value)
+                    f.GridDoc.ChooseAllRows(True)
+                    f.btnSaveKvitok.PerformClick()
+                End Sub)
+                Run(main, "MnuFrmGTD_ARJ_KVITOK_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Приём уведомлений осуществлён успешно."))
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathFromFTS_1459PP_UVED = kept
+        End Try
+        Assert.Equal("принят", status)
+        Dim saved = Rows(db.ConnectionString(), "GTD_ARJ_BANK_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CInt(r("GTD_ARJ_BANK_ID")) = id)
+        Assert.Equal("1", CStr(saved("STATUS_CHECK")))
+        Assert.Equal(notice, CStr(saved("KVIT_FILENAME")))
+        Assert.False(File.Exists(Path.Combine(uvDir, notice)))
+        Assert.True(File.Exists(Path.Combine(uvDir, Date.Today.ToString("dd.MM.yyyy"), notice)))
+    End Sub
+
 End Class
