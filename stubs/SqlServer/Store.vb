@@ -21,6 +21,8 @@ Public Class SqlStore
         Public Table As String
         Public Key As String
         Public Sets As New List(Of List(Of String))
+        ''' <summary>Result columns given as NAME=COLUMN: the column of the table the name answers.</summary>
+        Public Aliases As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
     End Class
 
     Private Class Table
@@ -45,7 +47,10 @@ Public Class SqlStore
             Dim p As New ProcInfo With {.Table = f(1), .Key = f(2)}
             If f.Length > 3 AndAlso f(3) <> "" Then
                 For Each part In f(3).Split("|"c)
-                    p.Sets.Add(part.Split(","c).Where(Function(x) x <> "").ToList())
+                    p.Sets.Add(part.Split(","c).Where(Function(x) x <> "").Select(Function(x) x.Split("="c)(0)).ToList())
+                    For Each spec In part.Split(","c).Where(Function(x) x.Contains("="))
+                        p.Aliases(spec.Split("="c)(0)) = spec.Split("="c)(1)
+                    Next
                 Next
             End If
             procs(f(0)) = p
@@ -111,7 +116,7 @@ Public Class SqlStore
                     Dim rs As New ResultSet()
                     rs.Columns.AddRange(cols)
                     For Each r In rows
-                        rs.Rows.Add(cols.Select(Function(c) If(r.ContainsKey(c), Cell(r, c), Answer(c, Nothing, Nothing, Nothing, NoArgs))).ToArray())
+                        rs.Rows.Add(cols.Select(Function(c) If(r.ContainsKey(c), Cell(r, c), If(info.Aliases.ContainsKey(c), Cell(r, info.Aliases(c)), Answer(c, Nothing, Nothing, Nothing, NoArgs)))).ToArray())
                     Next
                     res.Sets.Add(rs)
                     current = rows.FirstOrDefault()

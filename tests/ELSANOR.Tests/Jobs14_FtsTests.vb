@@ -316,4 +316,40 @@ Public Class Jobs14_FtsTests
         Assert.True(File.Exists(Path.Combine(uvDir, Date.Today.ToString("dd.MM.yyyy"), notice)))
     End Sub
 
+    ' 14.3 Журнал регистрации архивных файлов (1459-П): the bank's archives are listed; the status of one is set,
+    ' another is deleted.
+    <Fact>
+    Public Sub GtdArchiveJournal_SetsStatusAndDeletes()
+        ReadBCCASSET()
+        Dim tag = (Date.Now.Ticks Mod 900 + 100).ToString()
+        Dim kept = Insert(db.ConnectionString(), "GTD_ARJ_BANK_INSERT", "@GTD_ARJ_BANK_ID", "@ARJFILENAME", "KESDT_1000_0000_20240105_" & tag & ".arj", "@NUM_F", 1, "@DATE_F", #1/5/2024#)
+        Dim deleted = Insert(db.ConnectionString(), "GTD_ARJ_BANK_INSERT", "@GTD_ARJ_BANK_ID", "@ARJFILENAME", "KESDT_1000_0000_20240106_" & tag & ".arj", "@NUM_F", 2, "@DATE_F", #1/6/2024#)
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmGTD_ARJ_JOURNAL)(
+                Sub(f)
+                    Dim rowOf = Function(id As Integer) f.GridDoc.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("FILE_ID").Value) = id)
+                    f.GridDoc.CurrentCell = rowOf(kept).Cells("ARJFILENAME")
+                    f.cmbSTATUS.SelectedIndex = 1
+                    f.tbDATE_O.Text = "10.01.2024"
+                    f.tbPRIM.Text = "Принят ФТС"
+                    f.btnSave.PerformClick()
+                    f.GridDoc.CurrentCell = rowOf(deleted).Cells("ARJFILENAME")
+                    f.btnDel.PerformClick()
+                End Sub)
+                answers.Yes = True
+                Run(main, "MnuGTD_ARJ_JOURNAL_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Изменения внесены в базу данных."))
+            End Using
+        Finally
+            CloseMainWindow()
+        End Try
+        Dim journal = Rows(db.ConnectionString(), "GTD_ARJ_BANK_SELECT").Rows.Cast(Of DataRow).ToList()
+        Dim saved = journal.Single(Function(r) CInt(r("FILE_ID")) = kept)
+        Assert.Equal("1", CStr(saved("STATUS_CHECK")))
+        Assert.Equal("Принят ФТС", CStr(saved("PRIM")))
+        Assert.Equal(#1/10/2024#, CDate(saved("DATE_O")))
+        Assert.DoesNotContain(journal, Function(r) CInt(r("FILE_ID")) = deleted)
+    End Sub
+
 End Class
