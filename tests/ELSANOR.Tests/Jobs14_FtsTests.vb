@@ -352,4 +352,39 @@ Public Class Jobs14_FtsTests
         Assert.DoesNotContain(journal, Function(r) CInt(r("FILE_ID")) = deleted)
     End Sub
 
+    ' 14.8 347-П archives: a notice of acceptance from FTS is taken, and the archive journal then shows the archive
+    ' accepted.
+    <Fact>
+    Public Sub StatArchiveNotices_ShowTheArchiveAcceptedInTheJournal()
+        ReadBCCASSET()
+        Dim uvDir = NewFolder("uved_")
+        Dim arj = "KESSF_1000_0000_" & Date.Today.ToString("yyyyMMdd") & "_" & (Date.Now.Ticks Mod 900 + 100)
+        Dim id = Insert(db.ConnectionString(), "STAT_ARJ_BANK_INSERT", "@STAT_ARJ_BANK_ID", "@ARJFILENAME", arj & ".arj", "@NUM_F", 1, "@DATE_F", Date.Today, "@STATUS_CHECK", 0)
+        Dim notice = "UV" & arj & ".xml"
+        File.WriteAllText(Path.Combine(uvDir, notice), "Архивный файл " & arj & ".arj" & vbCrLf & "Результат: принят" & vbCrLf, Text.Encoding.GetEncoding(1251))
+        Dim shown As String = Nothing
+        Dim main = MainWindow()
+        Dim kept = Common.gPathFromFTS_347PP_UVED
+        Common.gPathFromFTS_347PP_UVED = uvDir
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmSTAT_ARJ_KVITOK)(
+                Sub(f)
+                    f.GridDoc.ChooseAllRows(True)
+                    f.btnSaveKvitok.PerformClick()
+                End Sub).Answer(Of FrmSTAT_ARJ_JOURNAL)(
+                Sub(f)
+                    shown = CStr(f.GridDoc.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("FILE_ID").Value) = id).Cells("PR_KVITOK").FormattedValue)
+                End Sub)
+                Run(main, "MnuFrmSTAT_ARJ_KVITOK_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Приём уведомлений осуществлён успешно."))
+                Run(main, "MnuSTAT_ARJ_JOURNAL_Click")
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathFromFTS_347PP_UVED = kept
+        End Try
+        Assert.Equal("1", shown)
+        Assert.Equal(notice, CStr(Rows(db.ConnectionString(), "STAT_ARJ_BANK_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CInt(r("FILE_ID")) = id)("KVIT_FILENAME")))
+    End Sub
+
 End Class
