@@ -17,16 +17,22 @@ Public Class Jobs14_FtsTests
     End Function
 
     ''' <summary>
-    ''' The signed-in bank's registration number as the FTS messages address it (number/branch); returns the one it
-    ''' replaces. The seed bank has the head office's bare number.
+    ''' A detail of the signed-in bank as the exchanges read it; returns the one it replaces. The seed bank has the head
+    ''' office's bare registration number (the messages address number/branch) and no KPP.
     ''' </summary>
-    Private Shared Function SetBankRegNumber(value As String) As String
-        Dim old = Common.gBankRegNumber
+    Private Shared Function SetBankField(name As String, value As String) As String
+        Common.gBankRegNumber.ToString()
         Dim session = GetType(BCCAS.Bank).Assembly.GetType("BCCAS.Session")
         Dim bank = session.GetField("Bank", BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Static).GetValue(Nothing)
         Dim values = DirectCast(GetType(BCCAS.Bank).GetField("_values", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(bank), Dictionary(Of String, String))
-        values("REGNB") = value
-        Return old
+        Dim old As String = Nothing
+        values.TryGetValue(name, old)
+        values(name) = value
+        Return If(old, "")
+    End Function
+
+    Private Shared Function SetBankRegNumber(value As String) As String
+        Return SetBankField("REGNB", value)
     End Function
 
     ''' <summary>A code of a reference list the FTS messages are checked against (procedure LIST_SELECT_NAME).</summary>
@@ -385,6 +391,46 @@ Public Class Jobs14_FtsTests
         End Try
         Assert.Equal("1", shown)
         Assert.Equal(notice, CStr(Rows(db.ConnectionString(), "STAT_ARJ_BANK_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CInt(r("FILE_ID")) = id)("KVIT_FILENAME")))
+    End Sub
+
+    ' 14.14 211-П: Приём справок / квитанций из ФНС России: a certificate of the FNS about an account abroad is read
+    ' into its query, and the file is moved into the dated subfolder.
+    <Fact>
+    Public Sub FnsCertificates_AreTakenIntoTheirQueries()
+        ReadBCCASSET()
+        Dim oldRegn = SetBankRegNumber("1000/0000")
+        Dim oldKpp = SetBankField("KPP", "770101001")
+        Dim replies = NewFolder("fns_")
+        Dim esId = Insert(db.ConnectionString(), "PR211_INSERT", "@ES_ID", "@ES_YEAR", "2024", "@ES_D_CREATE", #2/1/2024#, "@N_SCHET", "DE89370400440532013000")
+        Dim name = "ZAS1" & Common.gBankBIK.Substring(2, 7) & "_996520240201_" & esId.ToString("000000") & ".txt"
+        Dim reply = String.Join(vbCrLf, "ИдФайл:F1", "ТелОтпр:100", "ДолжнОтпр:Инспектор", "ФамОтпр:Петрова", "НомЗапр:2024_" & esId,
+                                "ДатаЗапр:01.02.2024", "ИННКО:" & BCCAS.Current.Bank.INN, "КППКО:770101001", "РегНомКО:1000", "НомФ:0",
+                                "НомСпр:15", "ДатаСпр:05.02.2024", "КодНалич:1", "===") & vbCrLf
+        File.WriteAllText(Path.Combine(replies, name), reply, Text.Encoding.GetEncoding(866))
+        Dim main = MainWindow()
+        Dim kept = Common.gPathFromFNS211PR
+        Common.gPathFromFNS211PR = replies
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm211PR_KVITOK)(
+                Sub(f)
+                    f.gridDoc.ChooseAllRows(True)
+                    f.btnSaveKvitok.PerformClick()
+                End Sub)
+                Run(main, "mnu211Pr_KVITOK_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Приём квитанций осуществлён успешно."))
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathFromFNS211PR = kept
+            SetBankRegNumber(oldRegn)
+            SetBankField("KPP", oldKpp)
+        End Try
+        Dim query = Rows(db.ConnectionString(), "PR211_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CInt(r("ES_ID")) = esId)
+        Assert.Equal("1", CStr(query("FNS_REPLY_TYPE")))
+        Assert.Equal("15", CStr(query("FNS_N_SPR")))
+        Assert.Equal("1", CStr(query("UVED_KOD")))
+        Assert.Equal("Петрова", CStr(query("FNS_FIO")))
+        Assert.True(File.Exists(Path.Combine(replies, Date.Today.ToString("dd.MM.yyyy"), name)))
     End Sub
 
 End Class
