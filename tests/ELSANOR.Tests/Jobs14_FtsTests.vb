@@ -141,13 +141,13 @@ Public Class Jobs14_FtsTests
         Assert.Equal({foreign, ours}, listed.ToArray())
 
         Dim details = Rows(db.ConnectionString(), "GTD_ARJ_FTS_DETAILS_SELECT").Rows.Cast(Of DataRow)
-        Dim ourRow = details.Single(Function(r) CStr(r("NFILE_ESDT")) = ours)
-        Dim foreignRow = details.Single(Function(r) CStr(r("NFILE_ESDT")) = foreign)
+        Dim ourRow = details.Single(Function(r) r("NFILE_ESDT").ToString() = ours)
+        Dim foreignRow = details.Single(Function(r) r("NFILE_ESDT").ToString() = foreign)
         Assert.Equal(nPc, CStr(ourRow("N_PC")))
         ' The DT of the right bank's ES is stored; the other's errors are kept instead.
-        Assert.Equal(New String() {}, Rows(db.ConnectionString(), "GTD_ES_ERROR_SELECT", "@GTD_ARJ_FTS_DETAILS_ID", ourRow("GTD_ARJ_FTS_DETAILS_ID")).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("KOD"))).ToArray())
-        Assert.Contains(Rows(db.ConnectionString(), "GTD_SELECT").Rows.Cast(Of DataRow), Function(r) CStr(r("GTD_ARJ_FTS_DETAILS_ID")) = CStr(ourRow("GTD_ARJ_FTS_DETAILS_ID")))
-        Assert.Equal({"17"}, Rows(db.ConnectionString(), "GTD_ES_ERROR_SELECT", "@GTD_ARJ_FTS_DETAILS_ID", foreignRow("GTD_ARJ_FTS_DETAILS_ID")).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("KOD"))).ToArray())
+        Assert.Equal(New String() {}, Rows(db.ConnectionString(), "GTD_ES_ERROR_SELECT", "@GTD_ARJ_FTS_DETAILS_ID", ourRow("GTD_ARJ_FTS_DETAILS_ID")).Rows.Cast(Of DataRow).Select(Function(r) r("KOD").ToString()).ToArray())
+        Assert.Contains(Rows(db.ConnectionString(), "GTD_SELECT").Rows.Cast(Of DataRow), Function(r) r("GTD_ARJ_FTS_DETAILS_ID").ToString() = CStr(ourRow("GTD_ARJ_FTS_DETAILS_ID")))
+        Assert.Equal({"17"}, Rows(db.ConnectionString(), "GTD_ES_ERROR_SELECT", "@GTD_ARJ_FTS_DETAILS_ID", foreignRow("GTD_ARJ_FTS_DETAILS_ID")).Rows.Cast(Of DataRow).Select(Function(r) r("KOD").ToString()).ToArray())
 
         ' Each ES has its receipt in the receipts folder, stored with it; the error is named in the other's receipt.
         For Each row In {ourRow, foreignRow}
@@ -207,12 +207,12 @@ Public Class Jobs14_FtsTests
         Assert.Equal({foreign, ours}, listed.ToArray())
 
         Dim details = Rows(db.ConnectionString(), "STAT_ARJ_FTS_DETAILS_SELECT").Rows.Cast(Of DataRow)
-        Dim ourRow = details.Single(Function(r) CStr(r("NFILE_ESSF")) = ours)
-        Dim foreignRow = details.Single(Function(r) CStr(r("NFILE_ESSF")) = foreign)
-        Assert.Equal(New String() {}, Rows(db.ConnectionString(), "STAT_ES_ERROR_SELECT", "@STAT_ARJ_FTS_DETAILS_ID", ourRow("STAT_ARJ_FTS_DETAILS_ID")).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("KOD"))).ToArray())
-        Assert.Equal({"16"}, Rows(db.ConnectionString(), "STAT_ES_ERROR_SELECT", "@STAT_ARJ_FTS_DETAILS_ID", foreignRow("STAT_ARJ_FTS_DETAILS_ID")).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("KOD"))).ToArray())
+        Dim ourRow = details.Single(Function(r) r("NFILE_ESSF").ToString() = ours)
+        Dim foreignRow = details.Single(Function(r) r("NFILE_ESSF").ToString() = foreign)
+        Assert.Equal(New String() {}, Rows(db.ConnectionString(), "STAT_ES_ERROR_SELECT", "@STAT_ARJ_FTS_DETAILS_ID", ourRow("STAT_ARJ_FTS_DETAILS_ID")).Rows.Cast(Of DataRow).Select(Function(r) r("KOD").ToString()).ToArray())
+        Assert.Equal({"16"}, Rows(db.ConnectionString(), "STAT_ES_ERROR_SELECT", "@STAT_ARJ_FTS_DETAILS_ID", foreignRow("STAT_ARJ_FTS_DETAILS_ID")).Rows.Cast(Of DataRow).Select(Function(r) r("KOD").ToString()).ToArray())
         ' The statistical form of the right bank's ES is stored.
-        Assert.Contains(Rows(db.ConnectionString(), "STAT_SELECT").Rows.Cast(Of DataRow), Function(r) CStr(r("STAT_ARJ_FTS_DETAILS_ID")) = CStr(ourRow("STAT_ARJ_FTS_DETAILS_ID")) AndAlso CStr(r("N_PC")) = nPc)
+        Assert.Contains(Rows(db.ConnectionString(), "STAT_SELECT").Rows.Cast(Of DataRow), Function(r) r("STAT_ARJ_FTS_DETAILS_ID").ToString() = CStr(ourRow("STAT_ARJ_FTS_DETAILS_ID")) AndAlso r("N_PC").ToString() = nPc)
 
         For Each row In {ourRow, foreignRow}
             Dim kvit = Path.Combine(kvitDir, CStr(Rows(db.ConnectionString(), "STAT_ARJ_FTS_DETAILS_SELECT", "@NFILE_ESSF", row("NFILE_ESSF")).Rows(0)("KVIT_FILENAME")))
@@ -315,7 +315,7 @@ Public Class Jobs14_FtsTests
             Common.gPathFromFTS_1459PP_UVED = kept
         End Try
         Assert.Equal("принят", status)
-        Dim saved = Rows(db.ConnectionString(), "GTD_ARJ_BANK_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CInt(r("GTD_ARJ_BANK_ID")) = id)
+        Dim saved = Rows(db.ConnectionString(), "GTD_ARJ_BANK_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("GTD_ARJ_BANK_ID").ToString() = CStr(id))
         Assert.Equal("1", CStr(saved("STATUS_CHECK")))
         Assert.Equal(notice, CStr(saved("KVIT_FILENAME")))
         Assert.False(File.Exists(Path.Combine(uvDir, notice)))
@@ -351,11 +351,11 @@ Public Class Jobs14_FtsTests
             CloseMainWindow()
         End Try
         Dim journal = Rows(db.ConnectionString(), "GTD_ARJ_BANK_SELECT").Rows.Cast(Of DataRow).ToList()
-        Dim saved = journal.Single(Function(r) CInt(r("FILE_ID")) = kept)
+        Dim saved = journal.Single(Function(r) r("FILE_ID").ToString() = CStr(kept))
         Assert.Equal("1", CStr(saved("STATUS_CHECK")))
         Assert.Equal("Принят ФТС", CStr(saved("PRIM")))
         Assert.Equal(#1/10/2024#, CDate(saved("DATE_O")))
-        Assert.DoesNotContain(journal, Function(r) CInt(r("FILE_ID")) = deleted)
+        Assert.DoesNotContain(journal, Function(r) r("FILE_ID").ToString() = CStr(deleted))
     End Sub
 
     ' 14.8 347-П archives: a notice of acceptance from FTS is taken, and the archive journal then shows the archive
@@ -390,7 +390,7 @@ Public Class Jobs14_FtsTests
             Common.gPathFromFTS_347PP_UVED = kept
         End Try
         Assert.Equal("1", shown)
-        Assert.Equal(notice, CStr(Rows(db.ConnectionString(), "STAT_ARJ_BANK_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CInt(r("FILE_ID")) = id)("KVIT_FILENAME")))
+        Assert.Equal(notice, CStr(Rows(db.ConnectionString(), "STAT_ARJ_BANK_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("FILE_ID").ToString() = CStr(id))("KVIT_FILENAME")))
     End Sub
 
     ' 14.14 211-П: Приём справок / квитанций из ФНС России: a certificate of the FNS about an account abroad is read
@@ -425,12 +425,52 @@ Public Class Jobs14_FtsTests
             SetBankRegNumber(oldRegn)
             SetBankField("KPP", oldKpp)
         End Try
-        Dim query = Rows(db.ConnectionString(), "PR211_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CInt(r("ES_ID")) = esId)
+        Dim query = Rows(db.ConnectionString(), "PR211_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("ES_ID").ToString() = CStr(esId))
         Assert.Equal("1", CStr(query("FNS_REPLY_TYPE")))
         Assert.Equal("15", CStr(query("FNS_N_SPR")))
         Assert.Equal("1", CStr(query("UVED_KOD")))
         Assert.Equal("Петрова", CStr(query("FNS_FIO")))
         Assert.True(File.Exists(Path.Combine(replies, Date.Today.ToString("dd.MM.yyyy"), name)))
+    End Sub
+
+    ' 14.9 Список принятых из ФТС России ЭС со статистическими формами: the forms of the client chosen are listed and
+    ' unloaded to Excel.
+    <Fact>
+    Public Sub StatFormsList_ListsAndUnloadsToExcel()
+        ReadBCCASSET()
+        Dim tag = Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim client = "ООО «СФ " & tag & "»"
+        Dim resident = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", client, "@NAMER_FOR_LIST", client)
+        Dim regnum = "10702070/010224/" & tag & "9"
+        Rows(db.ConnectionString(), "STAT_INSERT", "@STAT_ID", "24" & tag & "0001", "@RESIDENT_ID", resident, "@REGNUM", regnum,
+             "@N_PC", "24050001/1000/0000/1/1", "@NAMER", client, "@G04", "ЭК", "@G07_KOD", "USD", "@G07_STOIM", 500D, "@D_LOAD", Date.Today)
+        Dim listed As New List(Of String)
+        Dim before = Directory.GetFiles(Path.GetTempPath(), "Книга*.xlsx").ToList()
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmSF_LOAD_REPORT)(
+                Sub(f)
+                    f.cmbResidents.SelectedIndex = f.cmbResidents.Items.IndexOf(client)
+                    f.btnPrint.PerformClick()
+                    For Each r As DataGridViewRow In f.gridSF.Rows
+                        listed.Add(CStr(r.Cells("REGNUM").FormattedValue))
+                    Next
+                    f.btnExcel.PerformClick()
+                End Sub)
+                Run(main, "mnuSF_REPORTfromFTSMnu_Click")
+            End Using
+        Finally
+            CloseMainWindow()
+        End Try
+        Assert.Equal({regnum}, listed.ToArray())
+        Dim written = Directory.GetFiles(Path.GetTempPath(), "Книга*.xlsx").Except(before).Where(
+            Function(f)
+                Using book As New ClosedXML.Excel.XLWorkbook(f)
+                    Return book.Worksheet(1).CellsUsed().Any(Function(c) c.GetString() = regnum)
+                End Using
+            End Function).ToList()
+        Assert.Single(written)
+        File.Delete(written(0))
     End Sub
 
 End Class

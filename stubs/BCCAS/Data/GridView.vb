@@ -149,7 +149,8 @@ Namespace BCCAS.Data
                 _chosen.Clear()
                 AutoGenerateColumns = Columns.Count = 0
                 If table IsNot Nothing AndAlso Not String.IsNullOrEmpty(_filter) Then table.DefaultView.RowFilter = _filter
-                DataSource = table
+                ' Bound through a BindingSource, as the callers that export the grid's rows read it.
+                DataSource = If(table Is Nothing, Nothing, New BindingSource(table, ""))
                 If sortColumn IsNot Nothing AndAlso sortColumn.DataGridView Is Me AndAlso table IsNot Nothing AndAlso
                    table.Columns.Contains(sortColumn.DataPropertyName) Then Sort(sortColumn, sortDirection)
 
