@@ -473,4 +473,47 @@ Public Class Jobs14_FtsTests
         File.Delete(written(0))
     End Sub
 
+    ' 14.15 172-У: Формирование электронных сообщений: the messages of the UK chosen are written into the folder under
+    ' their names, checked against their schema, with a protocol.
+    <Fact>
+    Public Sub GasPaymentMessages_AreWrittenAndChecked()
+        ReadBCCASSET()
+        Dim oldRegn = SetBankRegNumber("1000/0000")
+        Dim esDir = NewFolder("es172_"), protocols = NewFolder("prot_")
+        Dim tag = (Date.Now.Ticks Mod 9000 + 1000).ToString()
+        Dim nPs = "2406" & tag & "/1000/0000/1/1"
+        Dim client = "ООО «Газ " & tag & "»"
+        Dim resident = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", client, "@NAMER_FOR_LIST", client)
+        Dim ps = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", resident, "@N_PS", nPs)
+        Dim es = Text.Encoding.GetEncoding(1251).GetBytes("<?xml version=""1.0"" encoding=""windows-1251""?><TRANSPORT><THEADER><RepType>ufts_vbk</RepType></THEADER><N_PS>" & nPs & "</N_PS></TRANSPORT>")
+        Rows(db.ConnectionString(), "U172_INFO_INSERT", "@RESIDENT_ID", resident, "@PS_ID", ps, "@NPP", 1, "@N_PS", nPs, "@NAMER", client,
+             "@INFO_DATE", Common.gBaseDate, "@INFO_RESULT", 1, "@SELECT_FLAG", False, "@ES_XML", es)
+        Dim main = MainWindow()
+        Dim kept = {Common.gPathToES172U, Common.gPathProtokol}
+        Common.gPathToES172U = esDir
+        Common.gPathProtokol = protocols
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm172U_ES)(
+                Sub(f)
+                    f.cmbResidents.SelectedIndex = f.cmbResidents.Items.IndexOf(client)
+                    f.btnSelect.PerformClick()
+                    f.btnSelectAll.PerformClick()
+                    f.btnMakeXML.PerformClick()
+                End Sub)
+                Run(main, "mnu172U_ES_Make_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Сформированы электронные сообщения"))
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathToES172U = kept(0)
+            Common.gPathProtokol = kept(1)
+            SetBankRegNumber(oldRegn)
+        End Try
+        Dim name = "VBK2406" & tag & "_1000_0000_1_1_1000_0000.xml"
+        Assert.Equal(es, File.ReadAllBytes(Path.Combine(esDir, name)))
+        Dim protocol = File.ReadAllText(Directory.GetFiles(protocols).Single(), Text.Encoding.Default)
+        Assert.Contains(name, protocol)
+        Assert.Contains("Соответствует", protocol)
+    End Sub
+
 End Class
