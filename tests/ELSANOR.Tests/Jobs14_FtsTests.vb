@@ -516,4 +516,42 @@ Public Class Jobs14_FtsTests
         Assert.Contains("Соответствует", protocol)
     End Sub
 
+    ' 14.17 172-У: Журнал регистрации архивных файлов: the archives are listed; the status of one is set, another is
+    ' deleted.
+    <Fact>
+    Public Sub GasArchiveJournal_SetsStatusAndDeletes()
+        ReadBCCASSET()
+        Dim tag = (Date.Now.Ticks Mod 900 + 100).ToString()
+        Dim kept = Insert(db.ConnectionString(), "U172_ES_INSERT", "@FILE_ID", "@ARJFILENAME", "UFTS_" & tag & "_1.arj", "@NUM_F", 1, "@DATE_F", #3/1/2024#, "@DATE_O", #3/1/2024#)
+        Dim deleted = Insert(db.ConnectionString(), "U172_ES_INSERT", "@FILE_ID", "@ARJFILENAME", "UFTS_" & tag & "_2.arj", "@NUM_F", 2, "@DATE_F", #3/2/2024#, "@DATE_O", #3/2/2024#)
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm172U_ES_JOURNAL)(
+                Sub(f)
+                    Dim ts = DirectCast(GetType(Frm172U_ES_JOURNAL).GetField("ts", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), DataGridTableStyle)
+                    Dim fileId = ts.GridColumnStyles.Cast(Of DataGridColumnStyle).ToList().FindIndex(Function(c) c.MappingName = "FILE_ID")
+                    Dim rowOf = Function(id As Integer) Enumerable.Range(0, 1000).First(Function(i) CInt(f.GridDoc(i, fileId)) = id)
+                    f.GridDoc.CurrentRowIndex = rowOf(kept)
+                    f.cmbPR_KVITOK.SelectedIndex = 1
+                    f.tbDATE_O.Text = "05.03.2024"
+                    f.tbPRIM.Text = "Принят ФТС"
+                    f.btnSave.PerformClick()
+                    f.GridDoc.CurrentRowIndex = rowOf(deleted)
+                    f.btnDel.PerformClick()
+                End Sub)
+                answers.Yes = True
+                Run(main, "mnu172U_ES_Journal_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Изменения внесены в базу данных."))
+            End Using
+        Finally
+            CloseMainWindow()
+        End Try
+        Dim journal = Rows(db.ConnectionString(), "U172_ES_SELECT").Rows.Cast(Of DataRow).ToList()
+        Dim saved = journal.Single(Function(r) r("FILE_ID").ToString() = CStr(kept))
+        Assert.Equal("1", saved("PR_KVITOK").ToString())
+        Assert.Equal("Принят ФТС", saved("PRIM").ToString())
+        Assert.Equal(#3/5/2024#, CDate(saved("DATE_O")))
+        Assert.DoesNotContain(journal, Function(r) r("FILE_ID").ToString() = CStr(deleted))
+    End Sub
+
 End Class
