@@ -554,4 +554,35 @@ Public Class Jobs14_FtsTests
         Assert.DoesNotContain(journal, Function(r) r("FILE_ID").ToString() = CStr(deleted))
     End Sub
 
+    ' 14.18 172-У: Приём уведомлений о принятии (непринятии) архивных файлов: a notice of acceptance marks its archive in
+    ' the journal, with the notice kept, and is moved into the dated subfolder.
+    <Fact>
+    Public Sub GasArchiveNotices_MarkTheArchiveAccepted()
+        ReadBCCASSET()
+        Dim uvDir = NewFolder("uv172_")
+        Dim arj = "UFTS_" & (Date.Now.Ticks Mod 900 + 100) & "_3.arj"
+        Dim id = Insert(db.ConnectionString(), "U172_ES_INSERT", "@FILE_ID", "@ARJFILENAME", arj, "@NUM_F", 3, "@DATE_F", #3/1/2024#, "@DATE_O", #3/1/2024#, "@PR_KVITOK", "0")
+        Dim notice = "UVRUBVBK_" & Path.GetFileNameWithoutExtension(arj) & ".xml"
+        File.WriteAllText(Path.Combine(uvDir, notice), "<?xml version=""1.0"" encoding=""utf-8""?><UV><ARH>" & arj & "</ARH><REZ_ARH>принят</REZ_ARH>" &
+                          "<DATE_ARH>01/03/2024</DATE_ARH><DATE_UV>04/03/2024</DATE_UV><TIME_UV>10:00:00</TIME_UV><SIZE_ARH>1024</SIZE_ARH>" &
+                          "<OPER>Иванова</OPER><TEL_OPER>100</TEL_OPER></UV>", New Text.UTF8Encoding(False))
+        Dim main = MainWindow()
+        Dim kept = Common.gPathToES172U_UVED
+        Common.gPathToES172U_UVED = uvDir
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm172U_ES_ARJ_KVIT)(Sub(f) f.btnSaveKvitok.PerformClick())
+                Run(main, "mnu172U_ES_UV_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Приём уведомлений осуществлён успешно."))
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathToES172U_UVED = kept
+        End Try
+        Dim saved = Rows(db.ConnectionString(), "U172_ES_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("FILE_ID").ToString() = CStr(id))
+        Assert.Equal("1", saved("PR_KVITOK").ToString())
+        Assert.Equal(#3/4/2024#, CDate(saved("D_REPLY")).Date)
+        Assert.Equal(notice, saved("REPLY_FILENAME").ToString())
+        Assert.True(File.Exists(Path.Combine(uvDir, Date.Today.ToString("dd.MM.yyyy"), notice)))
+    End Sub
+
 End Class
