@@ -89,6 +89,8 @@ Public Class SqlStore
             If name = "DOCUMENTS_CLOSE_OPEN" Then Return CloseOpenDocuments(args)
             Dim info As ProcInfo = Nothing
             procs.TryGetValue(name, info)
+            If name.EndsWith("_DEF_NUM_F", StringComparison.OrdinalIgnoreCase) AndAlso info IsNot Nothing AndAlso info.Sets.Count > 0 AndAlso
+               info.Sets(0).Contains("NUM_F") Then Return NextFileNumber(name.Substring(0, name.Length - "_DEF_NUM_F".Length), args)
             If info Is Nothing Then info = New ProcInfo With {.Table = ""}
             Dim sv = Split(name)
             Dim tableName = If(info.Table <> "", info.Table, sv.Item1)
@@ -255,6 +257,25 @@ Public Class SqlStore
         tables(name) = t
         Save()
     End Sub
+
+    ''' <summary>*_DEF_NUM_F: the next free number of the day's files (NUM_F), one above those of the table's rows of that DATE_F.</summary>
+    Private Function NextFileNumber(table As String, args As List(Of SqlArg)) As CallResult
+        Dim day = args.FirstOrDefault(Function(a) a.Name.Equals("DATE_F", StringComparison.OrdinalIgnoreCase))
+        Dim t As Table = Nothing
+        Dim max = 0
+        If tables.TryGetValue(table, t) Then
+            For Each r In t.Rows.Where(Function(x) day Is Nothing OrElse Normal(Cell(x, "DATE_F")) = Normal(day.Value))
+                Dim n As Integer
+                If Integer.TryParse(TdsType.ToText(Cell(r, "NUM_F")), n) Then max = Math.Max(max, n)
+            Next
+        End If
+        Dim res As New CallResult()
+        Dim rs As New ResultSet()
+        rs.Columns.Add("NUM_F")
+        rs.Rows.Add(New Object() {max + 1})
+        res.Sets.Add(rs)
+        Return res
+    End Function
 
     ''' <summary>DOCUMENTS_CLOSE_OPEN: every document table flagged 1 (@DOGOVOR, @PS, @OPLATA, ...) gets PR_CLOSE
     ''' ('*' passed, else NULL) on the rows of the given client, of all clients when none is given.</summary>

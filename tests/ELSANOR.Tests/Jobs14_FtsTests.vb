@@ -585,4 +585,46 @@ Public Class Jobs14_FtsTests
         Assert.True(File.Exists(Path.Combine(uvDir, Date.Today.ToString("dd.MM.yyyy"), notice)))
     End Sub
 
+    ' 14.2 Формирование архивных файлов (1459-П): the receipts of the folder are listed and chosen; the archiver
+    ' (ARJ32.EXE, a Windows program) is not shipped, so building stops at the program's own message and no archive is
+    ' registered.
+    <Fact>
+    Public Sub GtdArchives_StopAtTheMissingArchiver()
+        ReadBCCASSET()
+        Dim oldRegn = SetBankRegNumber("1000/0000")
+        Dim kvitDir = NewFolder("kvitka_"), arjDir = NewFolder("arj_")
+        Dim receipt = "ET10702070_010324_0012345_B_1000_0000_24" & (Date.Now.Ticks Mod 9000000000L + 1000000000L).ToString() & ".xml"
+        File.WriteAllText(Path.Combine(kvitDir, receipt), "<KVIT_ESDT_BNK/>" & vbCrLf & "КА")
+        Dim before = Rows(db.ConnectionString(), "GTD_ARJ_BANK_SELECT").Rows.Count
+        Dim listed As New List(Of String)
+        Dim main = MainWindow()
+        Dim kept = {Common.gPathToFTS_1459PP_KVIT_Secret, Common.gPathToFTS_1459PP_ARJ_KVIT}
+        Common.gPathToFTS_1459PP_KVIT_Secret = kvitDir
+        Common.gPathToFTS_1459PP_ARJ_KVIT = arjDir
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmGTD_ARJ)(
+                Sub(f)
+                    For Each r As DataGridViewRow In f.GridDoc.Rows
+                        listed.Add(CStr(r.Cells("FileName").Value))
+                    Next
+                    f.GridDoc.ChooseAllRows(True)
+                    f.cmbFIO.Text = "Иванова"
+                    f.tbTELEFON.Text = "100"
+                    f.btnMakeFile.PerformClick()
+                End Sub)
+                Run(main, "MnuGTD_ARJ_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("ARJ32.EXE"))
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Архивный файл не сформирован."))
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathToFTS_1459PP_KVIT_Secret = kept(0)
+            Common.gPathToFTS_1459PP_ARJ_KVIT = kept(1)
+            SetBankRegNumber(oldRegn)
+        End Try
+        Assert.Contains(receipt, listed)
+        Assert.Empty(Directory.GetFiles(arjDir))
+        Assert.Equal(before, Rows(db.ConnectionString(), "GTD_ARJ_BANK_SELECT").Rows.Count)
+    End Sub
+
 End Class
