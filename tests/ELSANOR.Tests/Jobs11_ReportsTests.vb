@@ -70,7 +70,7 @@ Public Class Jobs11_ReportsTests
     End Function
 
     ' 11.16 List of clients: the checked clients are saved as the selection and listed in the report.
-    <Fact(Skip:="Fails after the other report tests of the run (passes alone): the client is missing from the report; not yet found why.")>
+    <Fact>
     Public Sub ListOfClients_ShowsTheClientsInTheReport()
         Insert("RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Отчётный»", "@NAMER_FOR_LIST", "ООО «Отчётный»", "@INN", "7701000016")
         Dim form As New FrmOTCHET_RESIDENTS()
@@ -339,7 +339,7 @@ Public Class Jobs11_ReportsTests
     <Fact>
     Public Sub AdvancePayments_ShowsTheReport()
         SeedClient("ООО «Аванс»")
-        Insert("VIDOP_INSERT", "@RC", "@TYPE", 0, "@KOD", "11100", "@NAMEOP_INS", "Авансовый платёж")
+        Insert("VIDOP_INSERT", "@RC", "@KOD", "11100", "@NAMEOP_INS", "Авансовый платёж")
         Dim form As New FrmOTCHET_OPLATA_ADVANCE()
         Dim text = Run(form, Sub()
                                  Dim codes = Field(Of CheckedListBox)(form, "ChkLstBoxKODOP")
