@@ -17,8 +17,8 @@ Public Class Jobs14_FtsTests
     End Function
 
     ''' <summary>
-    ''' A detail of the signed-in bank as the exchanges read it; returns the one it replaces. The seed bank has the head
-    ''' office's bare registration number (the messages address number/branch) and no KPP.
+    ''' A detail of the signed-in bank as the exchanges read it; returns the one it replaces (the seed bank has no
+    ''' KPP).
     ''' </summary>
     Private Shared Function SetBankField(name As String, value As String) As String
         Common.gBankRegNumber.ToString()
@@ -29,10 +29,6 @@ Public Class Jobs14_FtsTests
         values.TryGetValue(name, old)
         values(name) = value
         Return If(old, "")
-    End Function
-
-    Private Shared Function SetBankRegNumber(value As String) As String
-        Return SetBankField("REGNB", value)
     End Function
 
     ''' <summary>A code of a reference list the FTS messages are checked against (procedure LIST_SELECT_NAME).</summary>
@@ -92,7 +88,6 @@ Public Class Jobs14_FtsTests
     <Fact>
     Public Sub GtdEs_TakesTheMessagesAndWritesTheirReceipts()
         ReadBCCASSET()
-        Dim oldRegn = SetBankRegNumber("1000/0000")
         Dim esDir = NewFolder("esdt_"), kvitDir = NewFolder("kvit_"), chosenDir = NewFolder("kvit_"), protocols = NewFolder("prot_")
         Dim nEs = CLng(Date.Now.Ticks Mod 1000000000L) * 10
         Dim nPc = "2401" & (nEs Mod 9000 + 1000) & "/1000/0000/2/1"
@@ -136,7 +131,6 @@ Public Class Jobs14_FtsTests
             Common.gPathFromFTS_1459PP_EM = kept(0)
             Common.gPathToFTS_1459PP_KVIT = kept(1)
             Common.gPathProtokol = kept(2)
-            SetBankRegNumber(oldRegn)
         End Try
         Assert.Equal({foreign, ours}, listed.ToArray())
 
@@ -166,7 +160,6 @@ Public Class Jobs14_FtsTests
     <Fact>
     Public Sub StatEs_TakesTheMessagesAndWritesTheirReceipts()
         ReadBCCASSET()
-        Dim oldRegn = SetBankRegNumber("1000/0000")
         Dim esDir = NewFolder("essf_"), kvitDir = NewFolder("kvit_"), protocols = NewFolder("prot_")
         Dim nEs = CLng(Date.Now.Ticks Mod 1000000000L) * 10
         Dim nPc = "2402" & (nEs Mod 9000 + 1000) & "/1000/0000/1/1"
@@ -202,7 +195,6 @@ Public Class Jobs14_FtsTests
             Common.gPathFromFTS_347PP_EM = kept(0)
             Common.gPathToFTS_347PP_KVIT = kept(1)
             Common.gPathProtokol = kept(2)
-            SetBankRegNumber(oldRegn)
         End Try
         Assert.Equal({foreign, ours}, listed.ToArray())
 
@@ -398,7 +390,6 @@ Public Class Jobs14_FtsTests
     <Fact>
     Public Sub FnsCertificates_AreTakenIntoTheirQueries()
         ReadBCCASSET()
-        Dim oldRegn = SetBankRegNumber("1000/0000")
         Dim oldKpp = SetBankField("KPP", "770101001")
         Dim replies = NewFolder("fns_")
         Dim esId = Insert(db.ConnectionString(), "PR211_INSERT", "@ES_ID", "@ES_YEAR", "2024", "@ES_D_CREATE", #2/1/2024#, "@N_SCHET", "DE89370400440532013000")
@@ -422,7 +413,6 @@ Public Class Jobs14_FtsTests
         Finally
             CloseMainWindow()
             Common.gPathFromFNS211PR = kept
-            SetBankRegNumber(oldRegn)
             SetBankField("KPP", oldKpp)
         End Try
         Dim query = Rows(db.ConnectionString(), "PR211_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("ES_ID").ToString() = CStr(esId))
@@ -478,7 +468,6 @@ Public Class Jobs14_FtsTests
     <Fact>
     Public Sub GasPaymentMessages_AreWrittenAndChecked()
         ReadBCCASSET()
-        Dim oldRegn = SetBankRegNumber("1000/0000")
         Dim esDir = NewFolder("es172_"), protocols = NewFolder("prot_")
         Dim tag = (Date.Now.Ticks Mod 9000 + 1000).ToString()
         Dim nPs = "2406" & tag & "/1000/0000/1/1"
@@ -507,7 +496,6 @@ Public Class Jobs14_FtsTests
             CloseMainWindow()
             Common.gPathToES172U = kept(0)
             Common.gPathProtokol = kept(1)
-            SetBankRegNumber(oldRegn)
         End Try
         Dim name = "VBK2406" & tag & "_1000_0000_1_1_1000_0000.xml"
         Assert.Equal(es, File.ReadAllBytes(Path.Combine(esDir, name)))
@@ -591,7 +579,6 @@ Public Class Jobs14_FtsTests
     <Fact>
     Public Sub GtdArchives_StopAtTheMissingArchiver()
         ReadBCCASSET()
-        Dim oldRegn = SetBankRegNumber("1000/0000")
         Dim kvitDir = NewFolder("kvitka_"), arjDir = NewFolder("arj_")
         Dim receipt = "ET10702070_010324_0012345_B_1000_0000_24" & (Date.Now.Ticks Mod 9000000000L + 1000000000L).ToString() & ".xml"
         File.WriteAllText(Path.Combine(kvitDir, receipt), "<KVIT_ESDT_BNK/>" & vbCrLf & "КА")
@@ -620,7 +607,6 @@ Public Class Jobs14_FtsTests
             CloseMainWindow()
             Common.gPathToFTS_1459PP_KVIT_Secret = kept(0)
             Common.gPathToFTS_1459PP_ARJ_KVIT = kept(1)
-            SetBankRegNumber(oldRegn)
         End Try
         Assert.Contains(receipt, listed)
         Assert.Empty(Directory.GetFiles(arjDir))
