@@ -613,4 +613,43 @@ Public Class Jobs14_FtsTests
         Assert.Equal(before, Rows(db.ConnectionString(), "GTD_ARJ_BANK_SELECT").Rows.Count)
     End Sub
 
+    ' 14.12 211-П: Формирование архивных файлов: the signed queries of the folder are listed and chosen; the archiver
+    ' (ARJ32.EXE) is not shipped, so packing fails and the archive registered for it is withdrawn again.
+    <Fact>
+    Public Sub FnsArchives_WithdrawTheArchiveWhenPackingFails()
+        ReadBCCASSET()
+        Dim kaDir = NewFolder("ka211_"), arjDir = NewFolder("arj211_")
+        Dim esId = Insert(db.ConnectionString(), "PR211_INSERT", "@ES_ID", "@ES_YEAR", "2024", "@ES_D_CREATE", #2/1/2024#)
+        Dim query = "ZAV1" & Common.gBankBIK.Substring(2, 7) & "_996520240201_" & esId.ToString("000000")
+        Rows(db.ConnectionString(), "PR211_UPDATE", "@ES_ID", esId, "@ES_FILENAME", query)
+        File.WriteAllText(Path.Combine(kaDir, query & ".txt"), "ИдФайл:F1")
+        Dim before = Rows(db.ConnectionString(), "PR211_ARJ_SELECT").Rows.Count
+        Dim listed As New List(Of String)
+        Dim main = MainWindow()
+        Dim kept = {Common.gPathToFNS211PR_ARJ, Common.gPathToFNS211PR_KA_Secret}
+        Common.gPathToFNS211PR_ARJ = arjDir
+        Common.gPathToFNS211PR_KA_Secret = kaDir
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm211PR_ARJ)(
+                Sub(f)
+                    For Each r As DataGridViewRow In f.gridDoc.Rows
+                        listed.Add(CStr(r.Cells("FileName").Value))
+                    Next
+                    f.gridDoc.ChooseAllRows(True)
+                    f.btnMakeFile.PerformClick()
+                End Sub)
+                Run(main, "mnu211Pr_ARJ_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("ARJ32.EXE"))
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Архивный файл не сформирован."))
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathToFNS211PR_ARJ = kept(0)
+            Common.gPathToFNS211PR_KA_Secret = kept(1)
+        End Try
+        Assert.Equal({query & ".txt"}, listed.ToArray())
+        Assert.Equal(before, Rows(db.ConnectionString(), "PR211_ARJ_SELECT").Rows.Count)
+        Assert.Equal("", Rows(db.ConnectionString(), "PR211_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("ES_ID").ToString() = CStr(esId))("ARJ_ID").ToString())
+    End Sub
+
 End Class
