@@ -652,4 +652,43 @@ Public Class Jobs14_FtsTests
         Assert.Equal("", Rows(db.ConnectionString(), "PR211_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("ES_ID").ToString() = CStr(esId))("ARJ_ID").ToString())
     End Sub
 
+    ' 14.16 172-У: Формирование архивных файлов: the signed messages of the folder are listed with their signatures;
+    ' the archiver (ARJ32.EXE) is not shipped, so building stops at the program's own message and nothing is
+    ' registered.
+    <Fact>
+    Public Sub GasArchives_StopAtTheMissingArchiver()
+        ReadBCCASSET()
+        Dim kaDir = NewFolder("ka172_"), arjDir = NewFolder("arj172_"), protocols = NewFolder("prot_")
+        Dim message = "VBK2406" & (Date.Now.Ticks Mod 9000 + 1000) & "_1000_0000_1_1_1000_0000.xml"
+        File.WriteAllText(Path.Combine(kaDir, message), "<TRANSPORT/>")
+        File.WriteAllText(Path.Combine(kaDir, message & "." & [GLOBAL].gExpUKEP), "signature")
+        Dim before = Rows(db.ConnectionString(), "U172_ES_SELECT").Rows.Count
+        Dim main = MainWindow()
+        Dim kept = {Common.gPathToES172U_ARJ, Common.gPathToES172U_KA_Secret, Common.gPathProtokol}
+        Common.gPathToES172U_ARJ = arjDir
+        Common.gPathToES172U_KA_Secret = kaDir
+        Common.gPathProtokol = protocols
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm172U_ES_ARJ)(
+                Sub(f)
+                    f.cmbFIO.Text = "Иванова"
+                    f.tbDOLGNOST.Text = "Экономист"
+                    f.tbTELEFON.Text = "100"
+                    f.btnMakeFile.PerformClick()
+                End Sub)
+                Run(main, "mnu172U_ES_Arj_Click")
+                Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("УКЭП"))
+                Assert.Contains(answers.Texts, Function(t) t.Contains("ARJ32.EXE"))
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Архивный файл не сформирован."))
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathToES172U_ARJ = kept(0)
+            Common.gPathToES172U_KA_Secret = kept(1)
+            Common.gPathProtokol = kept(2)
+        End Try
+        Assert.Empty(Directory.GetFiles(arjDir))
+        Assert.Equal(before, Rows(db.ConnectionString(), "U172_ES_SELECT").Rows.Count)
+    End Sub
+
 End Class
