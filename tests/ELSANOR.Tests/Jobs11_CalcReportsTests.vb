@@ -62,4 +62,44 @@ Public Class Jobs11_CalcReportsTests
         Assert.DoesNotContain("10702010/150326/0000202", shown)
     End Sub
 
+    ' 12.25-12.27 321-П monitoring: the grids' colour legends; the legend of the list not yet sent has only the
+    ' colour of operations the system recommends.
+    <Fact>
+    Public Sub Legend321P_ShowsTheColoursOfEachGrid()
+        Dim monitor As String() = Nothing, notSend As String() = Nothing
+        Using form As New Frm321P(), answers = New ModalAnswers().Answer(Of FrmLegenda321P)(
+            Sub(f)
+                Dim shown = {f.lblRed, f.lblBlue, f.lblGreen}.Where(Function(l) l.Visible).Select(Function(l) l.Text).ToArray()
+                If monitor Is Nothing Then monitor = shown Else notSend = shown
+            End Sub)
+            Run(form, "MnuShowLegMonitor_Click")
+            Run(form, "MnuShowLegNotSend_Click")
+            Assert.Empty(answers.Texts)
+        End Using
+        Assert.Equal(3, monitor.Length)
+        Assert.Equal({"Операция рекомендована системой"}, notSend)
+    End Sub
+
+    ' 13.3, 13.11, 13.36, 14.17 4512-У, 788-П and 172-У journals and receipt forms: «Условные обозначения» opens the legend
+    ' of the colours, the journal details naming the kind of message they list.
+    <Fact>
+    Public Sub ExchangeJournalLegends_OpenFromTheirForms()
+        Dim details As New List(Of String), opened As New List(Of String)
+        Using answers = New ModalAnswers().
+            Answer(Of FrmLegenda4512U_JOURNAL_DETAILS)(Sub(f) details.Add(f.lblGreen.Text)).
+            Answer(Of FrmLegenda4512U_JOURNAL)(Sub(f) opened.Add(f.Text)).
+            Answer(Of FrmLegenda4512U_KVIT)(Sub(f) opened.Add(f.lblBlack.Text))
+            For Each form As Form In {New Frm172U_ES_JOURNAL_DETAILS(), New Frm4512U_ESVT_JOURNAL_DETAILS(), New Frm4512U_ECVT_JOURNAL(), New Frm788P_ES_ARJ_KVIT()}
+                Using form
+                    Run(form, "MnuShowLeg_Click")
+                End Using
+            Next
+            Assert.Empty(answers.Texts)
+        End Using
+        Assert.Equal(2, details.Count)
+        Assert.StartsWith("ЭС ", details(0))
+        Assert.StartsWith("ЭСВТ ", details(1))
+        Assert.Equal({"Условные обозначения", "Квитанция: сообщение принято"}, opened)
+    End Sub
+
 End Class
