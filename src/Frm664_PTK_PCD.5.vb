@@ -156,8 +156,8 @@ Partial Public Class Frm664_PTK_PCD
     End Sub
 
     ''' <summary>
-    ''' Saves the signatories (SaveRekvizite) and writes the exchange file: reports for periods from
-    ''' March 2022 in the format of 28.02.2022, earlier ones in the format of 01.01.2019.
+    ''' Saves the signatories (SaveRekvizite) and writes the exchange file: a report for a period
+    ''' (checked by CheckPeriod) in the format of 28.02.2022, a month or ten days in the format of 01.01.2019.
     ''' </summary>
     Private Sub btnRun_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRun.Click
         Dim bRet As Boolean
@@ -196,8 +196,10 @@ Partial Public Class Frm664_PTK_PCD
             Exit Sub
         End If
 
+        If Not CheckPeriod() Then Exit Sub
+
         Cursor.Current = Cursors.WaitCursor
-        If sYear & sMonth >= "202203" Then
+        If rbtnPeriod.Checked Then
             bRet = ExportToPTKPCD_2022_02_28()
         Else
             bRet = ExportToPTKPCD_2019_01_01()

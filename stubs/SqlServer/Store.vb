@@ -100,6 +100,9 @@ Public Class SqlStore
             If tableName <> "" AndAlso Not tables.TryGetValue(tableName, t) Then t = New Table()
             Dim current As Dictionary(Of String, Object) = Nothing
             Dim newKey As Object = Nothing
+            Dim selected As List(Of Dictionary(Of String, Object)) = Nothing
+            ' The report forms' bank lists: BANKS_SELECT_WITH_MARK answers every bank marked, ..._WITHOUT_MARK none.
+            Dim mark As Object = If(name.EndsWith("_WITHOUT_MARK"), CObj(False), If(name.EndsWith("_WITH_MARK"), CObj(True), Nothing))
 
             Select Case verb
                 Case "SELECT", "SEL"
@@ -111,10 +114,11 @@ Public Class SqlStore
                     Dim rs As New ResultSet()
                     rs.Columns.AddRange(cols)
                     For Each r In rows
-                        rs.Rows.Add(cols.Select(Function(c) If(r.ContainsKey(c), Cell(r, c), Answer(c, Nothing, Nothing, Nothing, NoArgs))).ToArray())
+                        rs.Rows.Add(cols.Select(Function(c) If(mark IsNot Nothing AndAlso c = "MARK", mark, If(r.ContainsKey(c), Cell(r, c), Answer(c, Nothing, Nothing, Nothing, NoArgs)))).ToArray())
                     Next
                     res.Sets.Add(rs)
                     current = rows.FirstOrDefault()
+                    selected = rows
                 Case "INSERT"
                     current = New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
                     For Each kv In passed
@@ -158,7 +162,14 @@ Public Class SqlStore
                 Dim cols = If(info.Sets(s).Count > 0, info.Sets(s), New List(Of String) From {"RC"})
                 Dim rs As New ResultSet()
                 rs.Columns.AddRange(cols)
-                rs.Rows.Add(cols.Select(Function(c) Answer(c, key, newKey, current, passed)).ToArray())
+                If selected IsNot Nothing AndAlso info.Table <> "" Then
+                    ' A procedure whose line names its table answers each set from the same rows (linked sets, row by row).
+                    For Each r In selected
+                        rs.Rows.Add(cols.Select(Function(c) Cell(r, c)).ToArray())
+                    Next
+                Else
+                    rs.Rows.Add(cols.Select(Function(c) Answer(c, key, newKey, current, passed)).ToArray())
+                End If
                 res.Sets.Add(rs)
             Next
             If res.Sets.Count = 0 Then

@@ -62,6 +62,40 @@ Public Class Jobs11_CalcReportsTests
         Assert.DoesNotContain("10702010/150326/0000202", shown)
     End Sub
 
+    ' 11.6 0409664 → export to PTK PSD, for a period: the marked bank (by its BIK) with its attributes and the signatories go to the
+    ' exchange file, dated the working day after the period; a bank without operations gets the pr00 line.
+    <Fact>
+    Public Sub F664ExportToPtkPsd_WritesTheExchangeFileForThePeriod()
+        Dim file = Path.Combine(Path.GetTempPath(), "F664_PTKPCD_" & Guid.NewGuid().ToString("N") & ".txt")
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().Answer(Of Frm664_PTK_PCD)(
+            Sub(f)
+                f.rbtnPeriod.Checked = True
+                f.rbtnBIK.Checked = True
+                f.tbD_BEG.Text = "01.03.2026"
+                f.tbD_END.Text = "31.03.2026"
+                f.grdBANKS(0, 1) = True
+                f.tbRegN.Text = "1000"
+                f.cmbFIO_BOSS.Text = "Петров П.П."
+                f.tbPath.Text = file
+                f.btnRun.PerformClick()
+            End Sub)
+            Try
+                Run(main, "mnu664ExportPTKPCD_Click")
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.True(answers.Texts.Count = 1 AndAlso answers.Texts(0).Contains("Файл экспорта сформирован"), String.Join(" | ", answers.Texts))
+        End Using
+        Dim lines = IO.File.ReadAllLines(file, Text.Encoding.GetEncoding(1251))
+        IO.File.Delete(file)
+        Dim prefix = "044525000" & vbTab & "01.04.2026" & vbTab
+        Assert.Contains(prefix & "$attrib$2" & vbTab & "$attrib$" & vbTab & "regnom" & vbTab & "1000" & vbTab & "F664Rvo", lines)
+        Assert.Contains(prefix & "$attrib$2" & vbTab & "$attrib$" & vbTab & "fullname" & vbTab & "Банк" & vbTab & "F664Rvo", lines)
+        Assert.Contains(prefix & "$attrib$2" & vbTab & "$attrib$" & vbTab & "chiefname" & vbTab & "Петров П.П." & vbTab & "F664Rvo", lines)
+        Assert.Contains(prefix & "F664Rpr" & vbTab & "pr00" & vbTab & "val" & vbTab & "0" & vbTab & "$empty$", lines)
+    End Sub
+
     ' 12.25-12.27 321-П monitoring: the grids' colour legends; the legend of the list not yet sent has only the
     ' colour of operations the system recommends.
     <Fact>
