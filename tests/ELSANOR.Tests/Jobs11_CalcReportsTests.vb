@@ -96,6 +96,43 @@ Public Class Jobs11_CalcReportsTests
         Assert.Contains(prefix & "F664Rpr" & vbTab & "pr00" & vbTab & "val" & vbTab & "0" & vbTab & "$empty$", lines)
     End Sub
 
+    ' 11.10 0409402 → export to KLIKO: the banks listed marked are calculated and the month's results written to
+    ' the .SAV file, section 1 and section 2.
+    <Fact>
+    Public Sub F402ExportToKliko_WritesBothSections()
+        Dim folder = Path.Combine(Path.GetTempPath(), "F402_KLIKO_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        ' What F402_CALC leaves for the month: one section-1 line of the results.
+        Rows(db.ConnectionString(), "F402_ALL_INSERT", "@UID", BCCAS.Current.User.UID, "@YEAR", "2025", "@MONTH", "06", "@RAZDEL", "1",
+             "@REGNB", "1000/0001", "@D_VAL", #6/16/2025#, "@KOD_VAL", "840", "@SUM_VAL", 1234.5D, "@VID_USLUG", "20100", "@VID_DIRECTION", "1",
+             "@KODS", "276", "@NAMER", "ООО Экспорт")
+        Dim protocols = gPathProtokol
+        Dim main = MainWindow()
+        gPathProtokol = folder
+        Using answers = New ModalAnswers().Answer(Of Frm402_KLIKO)(
+            Sub(f)
+                f.cmbYear.Text = "2025"
+                f.cmbMonth.SelectedIndex = 5
+                f.tbPath.Text = Path.Combine(folder, "F4020625.SAV")
+                f.btnRun.PerformClick()
+            End Sub)
+            Try
+                Run(main, "mnu402ExportKLIKO_Click")
+            Finally
+                CloseViewers()
+                CloseMainWindow()
+                gPathProtokol = protocols
+            End Try
+            Assert.True(answers.Texts.Any(Function(t) t.Contains("сформирован файл")), String.Join(" | ", answers.Texts))
+        End Using
+        Dim lines = File.ReadAllLines(Path.Combine(folder, "F4020625.SAV"), Text.Encoding.GetEncoding(866))
+        Directory.Delete(folder, True)
+        Assert.Equal("<F402>", lines(0))
+        Assert.StartsWith("""0001"",""16.06.2025"",""840"",""1234.500""", lines(1))
+        Assert.Contains("""ООО Экспорт""", lines(1))
+        Assert.Equal("<F402_R2>", lines(2))
+    End Sub
+
     ' 12.25-12.27 321-П monitoring: the grids' colour legends; the legend of the list not yet sent has only the
     ' colour of operations the system recommends.
     <Fact>
