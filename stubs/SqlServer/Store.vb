@@ -213,11 +213,13 @@ Public Class SqlStore
         Return DBNull.Value
     End Function
 
-    ''' <summary>A row matches when every passed parameter that is a column of the table has its value (NULL and '' match all).</summary>
+    ''' <summary>A row matches when every passed parameter that is a column of the table has its value (NULL, '' and an id of 0 match all).</summary>
     Private Shared Function Matches(r As Dictionary(Of String, Object), passed As Dictionary(Of String, Object), t As Table) As Boolean
         For Each kv In passed
             If TypeOf kv.Value Is DBNull OrElse kv.Value Is Nothing OrElse TdsType.ToText(kv.Value) = "" Then Continue For
             If Not t.Columns.Contains(kv.Key, StringComparer.OrdinalIgnoreCase) Then Continue For
+            ' An id of 0 is the report filters' «все» (keys start at 1): it matches all.
+            If kv.Key.EndsWith("_ID", StringComparison.OrdinalIgnoreCase) AndAlso Normal(kv.Value) = "0" Then Continue For
             If Normal(Cell(r, kv.Key)) <> Normal(kv.Value) Then Return False
         Next
         Return True

@@ -133,6 +133,30 @@ Public Class Jobs11_CalcReportsTests
         Assert.Equal("<F402_R2>", lines(2))
     End Sub
 
+    ' 11.24 PD entered more than once: with «< все >» clients, groups and UK the report lists the PD of all clients.
+    <Fact>
+    Public Sub DoublePD_ShowsThePDOfAllClients()
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Дубль»", "@NAMER_FOR_LIST", "ООО «Дубль»")
+        Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@RC", "@RESIDENT_ID", client, "@N_GTD", "10702010/010226/0000333")
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().Answer(Of FrmSPR_CONFIRM_DOUBLE)(
+            Sub(f)
+                f.RadioBtnPrintWindow.Checked = True
+                f.btnPrint.PerformClick()
+            End Sub)
+            Try
+                Run(main, "mnuListDoublePD_Click")
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.True(answers.Texts.Count = 0, String.Join(" | ", answers.Texts))
+        End Using
+        Dim shown = ShownText()
+        CloseViewers()
+        Assert.Contains("SPR_CONFIRM_SELECT_DOUBLE", shown)
+        Assert.Contains("10702010/010226/0000333", shown)
+    End Sub
+
     ' 12.25-12.27 321-П monitoring: the grids' colour legends; the legend of the list not yet sent has only the
     ' colour of operations the system recommends.
     <Fact>
