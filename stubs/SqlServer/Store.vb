@@ -82,6 +82,7 @@ Public Class SqlStore
             Dim res As New CallResult()
             If CallFunction(name, args, res) Then Return res
             If name = "DOCUMENTS_CLOSE_OPEN" Then Return CloseOpenDocuments(args)
+            If name.EndsWith("_SAVE_VALUE") Then Return SaveValue(name.Substring(0, name.Length - "_SAVE_VALUE".Length), args)
             Dim info As ProcInfo = Nothing
             procs.TryGetValue(name, info)
             If info Is Nothing Then info = New ProcInfo With {.Table = ""}
@@ -280,6 +281,38 @@ Public Class SqlStore
             AddColumn(t, "PR_CLOSE")
         Next
         Save()
+        Dim res As New CallResult()
+        Dim rs As New ResultSet()
+        rs.Columns.Add("RC")
+        rs.Rows.Add(New Object() {0})
+        res.Sets.Add(rs)
+        Return res
+    End Function
+
+    ''' <summary>*_SAVE_VALUE (the settings tables TUNER_0409XXX, TUNER_PS_BY_DATE): the row of the passed ids, UID and
+    ''' names gets the other passed values; without one, a row of all of them is added.</summary>
+    Private Function SaveValue(tableName As String, args As List(Of SqlArg)) As CallResult
+        Dim keysPassed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+        Dim values As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+        For Each a In args.Where(Function(x) Not x.Name.StartsWith("#") AndAlso Not IsStatus(x.Name))
+            Dim n = a.Name.ToUpperInvariant()
+            If n.EndsWith("_ID") OrElse n = "UID" OrElse n.EndsWith("NAME") Then keysPassed(a.Name) = a.Value Else values(a.Name) = a.Value
+        Next
+        Dim t As Table = Nothing
+        If Not tables.TryGetValue(tableName, t) Then t = New Table()
+        Dim row = t.Rows.FirstOrDefault(Function(r) keysPassed.All(Function(kv) Normal(Cell(r, kv.Key)) = Normal(kv.Value)))
+        If row Is Nothing Then
+            row = New Dictionary(Of String, Object)(keysPassed, StringComparer.OrdinalIgnoreCase)
+            For Each kv In values
+                row(kv.Key) = kv.Value
+            Next
+            AddRow(tableName, t, row)
+        Else
+            For Each kv In values
+                row(kv.Key) = kv.Value : AddColumn(t, kv.Key)
+            Next
+            Save()
+        End If
         Dim res As New CallResult()
         Dim rs As New ResultSet()
         rs.Columns.Add("RC")

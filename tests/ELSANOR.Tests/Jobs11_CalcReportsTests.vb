@@ -157,6 +157,40 @@ Public Class Jobs11_CalcReportsTests
         Assert.Contains("10702010/010226/0000333", shown)
     End Sub
 
+    ' 11.14 Choose the information sources of 0409664 / 0409402: the sources saved are those the form shows
+    ' when opened again.
+    <Theory>
+    <InlineData("mnu664TypeLoad_Click")>
+    <InlineData("mnu402TypeLoad_Click")>
+    Public Sub DataSources_AreKeptWhenSaved(menu As String)
+        Dim shownAgain As Boolean() = Nothing
+        Dim opened = 0
+        Dim stepOn As Action(Of Form) =
+            Sub(f)
+                Dim box = Function(name As String) DirectCast(f.Controls.Find(name, True)(0), CheckBox)
+                opened += 1
+                If opened = 1 Then
+                    box("chkDocsVision").Checked = True
+                    box("chkHands").Checked = True
+                    box("chkBISkvit").Checked = False
+                    DirectCast(f.Controls.Find("btnSave", True)(0), Button).PerformClick()
+                Else
+                    shownAgain = {box("chkDocsVision").Checked, box("chkBISkvit").Checked, box("chkHands").Checked}
+                End If
+            End Sub
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().Answer(Of FrmTunerF664)(stepOn).Answer(Of FrmTunerF402)(stepOn)
+            Try
+                Run(main, menu)
+                Run(main, menu)
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.Equal({"Настройки сохранены."}, answers.Texts.Select(Function(t) t.Substring(t.IndexOf(": ") + 2).Replace("OK", "").Trim()))
+        End Using
+        Assert.Equal({True, False, True}, shownAgain)
+    End Sub
+
     ' 12.25-12.27 321-П monitoring: the grids' colour legends; the legend of the list not yet sent has only the
     ' colour of operations the system recommends.
     <Fact>
