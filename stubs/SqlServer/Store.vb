@@ -214,13 +214,19 @@ Public Class SqlStore
         Return DBNull.Value
     End Function
 
-    ''' <summary>A row matches when every passed parameter that is a column of the table has its value (NULL, '' and an id of 0 match all).</summary>
+    ''' <summary>A row matches when every passed parameter that is a column of the table has its value (NULL, '' and an id of 0 match all; a list "*A*# *B*" any of its codes).</summary>
     Private Shared Function Matches(r As Dictionary(Of String, Object), passed As Dictionary(Of String, Object), t As Table) As Boolean
         For Each kv In passed
             If TypeOf kv.Value Is DBNull OrElse kv.Value Is Nothing OrElse TdsType.ToText(kv.Value) = "" Then Continue For
             If Not t.Columns.Contains(kv.Key, StringComparer.OrdinalIgnoreCase) Then Continue For
             ' An id of 0 is the report filters' «все» (keys start at 1): it matches all.
             If kv.Key.EndsWith("_ID", StringComparison.OrdinalIgnoreCase) AndAlso Normal(kv.Value) = "0" Then Continue For
+            ' A list of codes as the selection forms pass it, "*A*# *B*": the row's value is one of them.
+            Dim text = TdsType.ToText(kv.Value).Trim()
+            If text.Length > 1 AndAlso text.StartsWith("*") AndAlso text.EndsWith("*") Then
+                If Not text.Split("#"c).Any(Function(c) Normal(c.Trim().Trim("*"c)) = Normal(Cell(r, kv.Key))) Then Return False
+                Continue For
+            End If
             If Normal(Cell(r, kv.Key)) <> Normal(kv.Value) Then Return False
         Next
         Return True

@@ -191,6 +191,46 @@ Public Class Jobs11_CalcReportsTests
         Assert.Equal({True, False, True}, shownAgain)
     End Sub
 
+    ' 11.12 0409402 → export to MS Excel: the payments of the chosen operation codes are written to the workbook.
+    <Fact>
+    Public Sub F402ToExcel_WritesThePaymentsOfTheChosenCodes()
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Услуги»", "@NAMER_FOR_LIST", "ООО «Услуги»")
+        Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@F402_KODOP", "11100", "@KOD_VAL", "978", "@SUM_VAL", 777.25D, "@N_REFER", "ПП-402-1")
+        Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@F402_KODOP", "10100", "@KOD_VAL", "978", "@SUM_VAL", 1D, "@N_REFER", "ПП-402-2")
+        Dim folder = Path.Combine(Path.GetTempPath(), "F402_XL_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Dim main = MainWindow()
+        Dim book As String = Nothing
+        Using answers = New ModalAnswers().Answer(Of Frm402ToExcel)(
+            Sub(f)
+                book = Path.Combine(folder, "0409402." & VK.ExcelExt)
+                f.tbPathToDOC.Text = book
+                f.ChkOpenInExcel.Checked = False
+                f.ChkIncludeHader.Checked = True
+                For i = 0 To f.ChkListVID_USLUG.Items.Count - 1
+                    f.ChkListVID_USLUG.SetItemChecked(i, False)
+                Next
+                For i = 0 To f.ChkListF402_KODOP.Items.Count - 1
+                    f.ChkListF402_KODOP.SetItemChecked(i, f.ChkListF402_KODOP.Items(i).ToString().Contains("11100"))
+                Next
+                f.btnRun.PerformClick()
+            End Sub)
+            Try
+                Run(main, "mnu402ExportExcel_Click")
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.True(answers.Texts.Count = 1 AndAlso answers.Texts(0).Contains("Экспорт данных успешно произведен"), String.Join(" | ", answers.Texts))
+        End Using
+        Dim cells As List(Of String)
+        Using workbook As New ClosedXML.Excel.XLWorkbook(book)
+            cells = workbook.Worksheet(1).CellsUsed().Select(Function(c) c.GetString()).ToList()
+        End Using
+        Directory.Delete(folder, True)
+        Assert.Contains("ПП-402-1", cells)
+        Assert.DoesNotContain("ПП-402-2", cells)
+    End Sub
+
     ' 12.25-12.27 321-П monitoring: the grids' colour legends; the legend of the list not yet sent has only the
     ' colour of operations the system recommends.
     <Fact>
