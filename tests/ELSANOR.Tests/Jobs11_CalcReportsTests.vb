@@ -231,6 +231,43 @@ Public Class Jobs11_CalcReportsTests
         Assert.DoesNotContain("ПП-402-2", cells)
     End Sub
 
+    ' 11.15 Currency-operations database to Excel: the chosen client's operations are written to the workbook and
+    ' its path kept in the settings.
+    <Fact>
+    Public Sub CurrencyOperationsDatabase_WritesTheClientsOperations()
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «База ВО»", "@NAMER_FOR_LIST", "ООО «База ВО»")
+        Dim other = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Чужой»", "@NAMER_FOR_LIST", "ООО «Чужой»")
+        Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@N_SCHET", "40702840100000000015", "@KODOP", "10100", "@SUMP", 500D)
+        Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", other, "@N_SCHET", "40702840100000000099", "@KODOP", "10100", "@SUMP", 9D)
+        Dim folder = Path.Combine(Path.GetTempPath(), "DBVO_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Dim main = MainWindow()
+        Dim book As String = Nothing
+        Using answers = New ModalAnswers().Answer(Of FrmDBValOper)(
+            Sub(f)
+                book = Path.Combine(folder, "dbvo." & VK.ExcelExt)
+                f.tbPathToDOC.Text = book
+                f.ChkOpenInExcel.Checked = False
+                Pick(f.cmbResidents, "ООО «База ВО»")
+                f.btnRun.PerformClick()
+            End Sub)
+            Try
+                Run(main, "mnuDatabaseVO_Click")
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.True(answers.Texts.Count = 1 AndAlso answers.Texts(0).Contains("Экспорт данных успешно произведен"), String.Join(" | ", answers.Texts))
+        End Using
+        Dim cells As List(Of String)
+        Using workbook As New ClosedXML.Excel.XLWorkbook(book)
+            cells = workbook.Worksheet(1).CellsUsed().Select(Function(c) c.GetString()).ToList()
+        End Using
+        Directory.Delete(folder, True)
+        Assert.Contains("40702840100000000015", cells)
+        Assert.DoesNotContain("40702840100000000099", cells)
+        Assert.Equal(book, GetPrivateIni(gAppName, "DB_VAL_OPER_EXCEL_PATH", gBCCASSETFileName))
+    End Sub
+
     ' 12.25-12.27 321-П monitoring: the grids' colour legends; the legend of the list not yet sent has only the
     ' colour of operations the system recommends.
     <Fact>
