@@ -268,6 +268,31 @@ Public Class Jobs11_CalcReportsTests
         Assert.Equal(book, GetPrivateIni(gAppName, "DB_VAL_OPER_EXCEL_PATH", gBCCASSETFileName))
     End Sub
 
+    ' 11.37 Main information on an unregistered contract: the chosen client's contract reaches the report.
+    <Fact>
+    Public Sub UnregisteredContractReport_ShowsTheChosenContract()
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Без УК»", "@NAMER_FOR_LIST", "ООО «Без УК»")
+        Insert(db.ConnectionString(), "DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", client, "@N_KONTR", "НК-2026/5", "@D_KONTR", #3/2/2026#, "@VID_KONTR", "1")
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().Answer(Of FrmDOGOVOR_NOUK_REPORT)(
+            Sub(f)
+                Pick(f.cmbResidents, "ООО «Без УК»")
+                Pick(f.cmbDOG, "НК-2026/5")
+                f.BtnRun.PerformClick()
+            End Sub)
+            Try
+                Run(main, "mnuReportDOG_Click")
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.True(answers.Texts.Count = 0, String.Join(" | ", answers.Texts))
+        End Using
+        Dim shown = ShownText()
+        CloseViewers()
+        Assert.Contains("DOGOVOR_NOUK_REPORT", shown)
+        Assert.Contains("НК-2026/5", shown)
+    End Sub
+
     ' 12.25-12.27 321-П monitoring: the grids' colour legends; the legend of the list not yet sent has only the
     ' colour of operations the system recommends.
     <Fact>
