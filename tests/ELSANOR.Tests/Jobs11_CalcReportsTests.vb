@@ -293,6 +293,42 @@ Public Class Jobs11_CalcReportsTests
         Assert.Contains("НК-2026/5", shown)
     End Sub
 
+    ' 11.4 0409664 opening balances: the balances form for the month (as «Заполнить остатки на начало отчётного
+    ' периода» of the 0409664 forms opens it), «Добавить» a currency's balance; it is saved for that month and listed.
+    <Fact>
+    Public Sub F664OpeningBalances_AddsTheCurrencysBalanceForTheMonth()
+        Rows(db.ConnectionString(), "F664_TUNER_INSERT", "@YEAR", "2024", "@MONTH", "03", "@KVAL", "840", "@REST_BEGIN", 10D, "@TYPE_SCHET", DBNull.Value)
+        Dim listed = -1
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().
+            Answer(Of FrmTuner664)(
+                Sub(f)
+                    f.btnAdd.PerformClick()
+                    listed = Count_664_TUNER
+                End Sub).
+            Answer(Of FrmTuner664D)(
+                Sub(f)
+                    f.tbKVAL.Text = "756"
+                    f.tbREST.Text = "2500"
+                    f.btnSave.PerformClick()
+                End Sub)
+            Try
+                Tuner664_Year = "2024"
+                Tuner664_Month = "03"
+                Using form As New FrmTuner664()
+                    form.ShowDialog()
+                End Using
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.True(answers.Texts.Count = 1 AndAlso answers.Texts(0).Contains("Информация добавлена в базу данных"), String.Join(" | ", answers.Texts))
+        End Using
+        Dim saved = Rows(db.ConnectionString(), "F664_TUNER_SELECT", "@YEAR", "2024", "@MONTH", "03").Rows.Cast(Of DataRow)().Where(Function(r) CStr(r("KVAL")) = "756").ToList()
+        Assert.Single(saved)
+        Assert.Equal(2500D, Convert.ToDecimal(saved(0)("REST_BEGIN")))
+        Assert.True(listed >= 2)
+    End Sub
+
     ' 12.25-12.27 321-П monitoring: the grids' colour legends; the legend of the list not yet sent has only the
     ' colour of operations the system recommends.
     <Fact>
