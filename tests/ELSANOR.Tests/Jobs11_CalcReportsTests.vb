@@ -329,6 +329,34 @@ Public Class Jobs11_CalcReportsTests
         Assert.True(listed >= 2)
     End Sub
 
+    ' 11.9 0409402 → report: the month's calculated lines are shown in the report of that period (an empty form is
+    ' offered when the check finds the report not calculated).
+    <Fact>
+    Public Sub F402Report_ShowsTheMonthsLines()
+        Rows(db.ConnectionString(), "F402_ALL_INSERT", "@UID", BCCAS.Current.User.UID, "@YEAR", "2025", "@MONTH", "07", "@RAZDEL", "1",
+             "@REGNB", "1000/0000", "@KOD_VAL", "156", "@SUM_VAL", 42D, "@NAMER", "ООО «Отчёт 402»")
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().Answer(Of Frm402)(
+            Sub(f)
+                f.cmbYear.Text = "2025"
+                f.cmbMonth.SelectedIndex = 6
+                f.cmbFIO_ISPOLNITEL.Text = "Сидоров С.С."
+                f.btnPrint.PerformClick()
+            End Sub)
+            answers.Yes = True
+            Try
+                Run(main, "mnu402_Click")
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.True(answers.Texts.All(Function(t) t.Contains("Отобразить пустую печатную форму")), String.Join(" | ", answers.Texts))
+        End Using
+        Dim shown = ShownText()
+        CloseViewers()
+        Assert.Contains("F402_PRINT_SELECT", shown)
+        Assert.Contains("ООО «Отчёт 402»", shown)
+    End Sub
+
     ' 12.25-12.27 321-П monitoring: the grids' colour legends; the legend of the list not yet sent has only the
     ' colour of operations the system recommends.
     <Fact>
