@@ -357,6 +357,40 @@ Public Class Jobs11_CalcReportsTests
         Assert.Contains("ООО «Отчёт 402»", shown)
     End Sub
 
+    ' 11.39 Additional: UK as of a date, automatic mode: the saved settings (UK kinds, folder) are those the form
+    ' shows when opened again.
+    <Fact>
+    Public Sub UKByDateAutoSettings_AreKeptWhenSaved()
+        Dim folder = Path.Combine(Path.GetTempPath(), "PS_BY_DATE_" & Guid.NewGuid().ToString("N"))
+        Dim shownAgain As Object() = Nothing
+        Dim opened = 0
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().Answer(Of FrmOTCHET_PS_BY_DATE)(
+            Sub(f)
+                opened += 1
+                If opened = 1 Then
+                    f.TabMode.SelectedTab = f.TabAuto
+                    f.ChkTimeRun.Checked = False
+                    f.chkPS_MOD_AUTO.Checked = False
+                    f.chkPS_CLOSE_AUTO.Checked = True
+                    f.tbPathToFile_AUTO.Text = folder
+                    f.btnSaveTuner.PerformClick()
+                Else
+                    shownAgain = {f.chkPS_MOD_AUTO.Checked, f.chkPS_CLOSE_AUTO.Checked, f.tbPathToFile_AUTO.Text}
+                End If
+            End Sub)
+            Try
+                Run(main, "mnuListPS_By_Date_Click")
+                Run(main, "mnuListPS_By_Date_Click")
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.True(answers.Texts.Count = 1 AndAlso answers.Texts(0).Contains("Настройки для режима автоматического формирования отчёта сохранены"), opened & ": " & String.Join(" | ", answers.Texts))
+        End Using
+        Directory.Delete(folder)
+        Assert.Equal(New Object() {False, True, folder}, shownAgain)
+    End Sub
+
     ' 12.25-12.27 321-П monitoring: the grids' colour legends; the legend of the list not yet sent has only the
     ' colour of operations the system recommends.
     <Fact>
