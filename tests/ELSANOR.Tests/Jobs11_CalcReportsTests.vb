@@ -385,7 +385,7 @@ Public Class Jobs11_CalcReportsTests
             Finally
                 CloseMainWindow()
             End Try
-            Assert.True(answers.Texts.Count = 1 AndAlso answers.Texts(0).Contains("Настройки для режима автоматического формирования отчёта сохранены"), opened & ": " & String.Join(" | ", answers.Texts))
+            Assert.True(answers.Texts.Count = 1 AndAlso answers.Texts(0).Contains("Настройки для режима автоматического формирования отчёта сохранены"), String.Join(" | ", answers.Texts))
         End Using
         Directory.Delete(folder)
         Assert.Equal(New Object() {False, True, folder}, shownAgain)
