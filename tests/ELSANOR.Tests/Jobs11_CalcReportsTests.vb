@@ -1,0 +1,434 @@
+' Group 11, the calculated reports (0409664, 0409402, 0409665) and the forms joined for them, with the legend
+' windows of the exchange journals and the corrective-declaration lists of group 14: each opened as its menu or
+' caller opens it, run, and checked on its effect (the file written, the report handed to the viewer).
+Imports System.IO
+Imports System.Reflection
+
+<Collection("Database")>
+Public Class Jobs11_CalcReportsTests
+    Private ReadOnly db As DatabaseFixture
+
+    Public Sub New(db As DatabaseFixture)
+        Me.db = db
+    End Sub
+
+    ''' <summary>The text the report viewer shows: what the program handed the report.</summary>
+    Private Shared Function ShownText() As String
+        Dim viewer = CType(GetType(FrmReportViewer).GetField("Viewer", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), Control)
+        Return If(viewer Is Nothing OrElse viewer.Controls.Count = 0, "", viewer.Controls(0).Text)
+    End Function
+
+    Private Shared Sub CloseViewers()
+        For Each f In Application.OpenForms.OfType(Of FrmReportViewer)().ToList()
+            f.Dispose()
+        Next
+    End Sub
+
+    Private Shared Sub Pick(combo As ComboBox, text As String)
+        combo.SelectedIndex = combo.Items.Cast(Of Object)().ToList().FindIndex(Function(x) x.ToString().Contains(text))
+    End Sub
+
+    ' 14.6 / 14.10 Lists of corrective declarations and statistical forms: one form, opened with True by the
+    ' declarations item and False by the statistical forms item; the chosen client's documents reach the report.
+    <Theory>
+    <InlineData("mnuKDT_REPORTfromFTSMnu_Click", "SPR_CONFIRM_SELECT_KOR_GTD")>
+    <InlineData("mnuKSF_REPORTfromFTSMnu_Click", "SPR_CONFIRM_SELECT_KOR_STAT")>
+    Public Sub CorrectiveDeclarations_ShowTheChosenClientsDocuments(menu As String, procedure As String)
+        Dim chosen = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Корректор»", "@NAMER_FOR_LIST", "ООО «Корректор»")
+        Dim other = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Другой»", "@NAMER_FOR_LIST", "ООО «Другой»")
+        Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@RC", "@RESIDENT_ID", chosen, "@N_GTD", "10702010/150326/0000101", "@KOR_GTD", 1)
+        Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@RC", "@RESIDENT_ID", other, "@N_GTD", "10702010/150326/0000202", "@KOR_GTD", 1)
+        Dim main = MainWindow()
+        Dim title As String = Nothing
+        Using answers = New ModalAnswers().Answer(Of FrmOTCHET_KOR_DT)(
+            Sub(f)
+                title = f.Text
+                Pick(f.cmbResidents, "ООО «Корректор»")
+                f.RadioBtnPrintWindow.Checked = True
+                f.btnPrint.PerformClick()
+            End Sub)
+            Try
+                Run(main, menu)
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.True(answers.Texts.Count = 0, String.Join(" | ", answers.Texts))
+        End Using
+        Dim shown = ShownText()
+        CloseViewers()
+        Assert.Equal(procedure = "SPR_CONFIRM_SELECT_KOR_STAT", title = "Список корректирующих статистических форм")
+        Assert.Contains(procedure, shown)
+        Assert.Contains("10702010/150326/0000101", shown)
+        Assert.DoesNotContain("10702010/150326/0000202", shown)
+    End Sub
+
+    ' 11.6 0409664 → export to PTK PSD, for a period: the marked bank (by its BIK) with its attributes and the signatories go to the
+    ' exchange file, dated the working day after the period; a bank without operations gets the pr00 line.
+    <Fact>
+    Public Sub F664ExportToPtkPsd_WritesTheExchangeFileForThePeriod()
+        Dim file = Path.Combine(Path.GetTempPath(), "F664_PTKPCD_" & Guid.NewGuid().ToString("N") & ".txt")
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().Answer(Of Frm664_PTK_PCD)(
+            Sub(f)
+                f.rbtnPeriod.Checked = True
+                f.rbtnBIK.Checked = True
+                f.tbD_BEG.Text = "01.03.2026"
+                f.tbD_END.Text = "31.03.2026"
+                f.grdBANKS(0, 1) = True
+                f.tbRegN.Text = "1000"
+                f.cmbFIO_BOSS.Text = "Петров П.П."
+                f.tbPath.Text = file
+                f.btnRun.PerformClick()
+            End Sub)
+            Try
+                Run(main, "mnu664ExportPTKPCD_Click")
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.True(answers.Texts.Count = 1 AndAlso answers.Texts(0).Contains("Файл экспорта сформирован"), String.Join(" | ", answers.Texts))
+        End Using
+        Dim lines = IO.File.ReadAllLines(file, Text.Encoding.GetEncoding(1251))
+        IO.File.Delete(file)
+        Dim prefix = "044525000" & vbTab & "01.04.2026" & vbTab
+        Assert.Contains(prefix & "$attrib$2" & vbTab & "$attrib$" & vbTab & "regnom" & vbTab & "1000" & vbTab & "F664Rvo", lines)
+        Assert.Contains(prefix & "$attrib$2" & vbTab & "$attrib$" & vbTab & "fullname" & vbTab & "Банк" & vbTab & "F664Rvo", lines)
+        Assert.Contains(prefix & "$attrib$2" & vbTab & "$attrib$" & vbTab & "chiefname" & vbTab & "Петров П.П." & vbTab & "F664Rvo", lines)
+        Assert.Contains(prefix & "F664Rpr" & vbTab & "pr00" & vbTab & "val" & vbTab & "0" & vbTab & "$empty$", lines)
+    End Sub
+
+    ' 11.10 0409402 → export to KLIKO: the banks listed marked are calculated and the month's results written to
+    ' the .SAV file, section 1 and section 2.
+    <Fact>
+    Public Sub F402ExportToKliko_WritesBothSections()
+        Dim folder = Path.Combine(Path.GetTempPath(), "F402_KLIKO_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        ' What F402_CALC leaves for the month: one section-1 line of the results.
+        Rows(db.ConnectionString(), "F402_ALL_INSERT", "@UID", BCCAS.Current.User.UID, "@YEAR", "2025", "@MONTH", "06", "@RAZDEL", "1",
+             "@REGNB", "1000/0001", "@D_VAL", #6/16/2025#, "@KOD_VAL", "840", "@SUM_VAL", 1234.5D, "@VID_USLUG", "20100", "@VID_DIRECTION", "1",
+             "@KODS", "276", "@NAMER", "ООО Экспорт")
+        Dim protocols = gPathProtokol
+        Dim main = MainWindow()
+        gPathProtokol = folder
+        Using answers = New ModalAnswers().Answer(Of Frm402_KLIKO)(
+            Sub(f)
+                f.cmbYear.Text = "2025"
+                f.cmbMonth.SelectedIndex = 5
+                f.tbPath.Text = Path.Combine(folder, "F4020625.SAV")
+                f.btnRun.PerformClick()
+            End Sub)
+            Try
+                Run(main, "mnu402ExportKLIKO_Click")
+            Finally
+                CloseViewers()
+                CloseMainWindow()
+                gPathProtokol = protocols
+            End Try
+            Assert.True(answers.Texts.Any(Function(t) t.Contains("сформирован файл")), String.Join(" | ", answers.Texts))
+        End Using
+        Dim lines = File.ReadAllLines(Path.Combine(folder, "F4020625.SAV"), Text.Encoding.GetEncoding(866))
+        Directory.Delete(folder, True)
+        Assert.Equal("<F402>", lines(0))
+        Assert.StartsWith("""0001"",""16.06.2025"",""840"",""1234.500""", lines(1))
+        Assert.Contains("""ООО Экспорт""", lines(1))
+        Assert.Equal("<F402_R2>", lines(2))
+    End Sub
+
+    ' 11.24 PD entered more than once: with «< все >» clients, groups and UK the report lists the PD of all clients.
+    <Fact>
+    Public Sub DoublePD_ShowsThePDOfAllClients()
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Дубль»", "@NAMER_FOR_LIST", "ООО «Дубль»")
+        Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@RC", "@RESIDENT_ID", client, "@N_GTD", "10702010/010226/0000333")
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().Answer(Of FrmSPR_CONFIRM_DOUBLE)(
+            Sub(f)
+                f.RadioBtnPrintWindow.Checked = True
+                f.btnPrint.PerformClick()
+            End Sub)
+            Try
+                Run(main, "mnuListDoublePD_Click")
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.True(answers.Texts.Count = 0, String.Join(" | ", answers.Texts))
+        End Using
+        Dim shown = ShownText()
+        CloseViewers()
+        Assert.Contains("SPR_CONFIRM_SELECT_DOUBLE", shown)
+        Assert.Contains("10702010/010226/0000333", shown)
+    End Sub
+
+    ' 11.14 Choose the information sources of 0409664 / 0409402: the sources saved are those the form shows
+    ' when opened again.
+    <Theory>
+    <InlineData("mnu664TypeLoad_Click")>
+    <InlineData("mnu402TypeLoad_Click")>
+    Public Sub DataSources_AreKeptWhenSaved(menu As String)
+        Dim shownAgain As Boolean() = Nothing
+        Dim opened = 0
+        Dim stepOn As Action(Of Form) =
+            Sub(f)
+                Dim box = Function(name As String) DirectCast(f.Controls.Find(name, True)(0), CheckBox)
+                opened += 1
+                If opened = 1 Then
+                    box("chkDocsVision").Checked = True
+                    box("chkHands").Checked = True
+                    box("chkBISkvit").Checked = False
+                    DirectCast(f.Controls.Find("btnSave", True)(0), Button).PerformClick()
+                Else
+                    shownAgain = {box("chkDocsVision").Checked, box("chkBISkvit").Checked, box("chkHands").Checked}
+                End If
+            End Sub
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().Answer(Of FrmTunerF664)(stepOn).Answer(Of FrmTunerF402)(stepOn)
+            Try
+                Run(main, menu)
+                Run(main, menu)
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.Equal({"Настройки сохранены."}, answers.Texts.Select(Function(t) t.Substring(t.IndexOf(": ") + 2).Replace("OK", "").Trim()))
+        End Using
+        Assert.Equal({True, False, True}, shownAgain)
+    End Sub
+
+    ' 11.12 0409402 → export to MS Excel: the payments of the chosen operation codes are written to the workbook.
+    <Fact>
+    Public Sub F402ToExcel_WritesThePaymentsOfTheChosenCodes()
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Услуги»", "@NAMER_FOR_LIST", "ООО «Услуги»")
+        Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@F402_KODOP", "11100", "@KOD_VAL", "978", "@SUM_VAL", 777.25D, "@N_REFER", "ПП-402-1")
+        Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@F402_KODOP", "10100", "@KOD_VAL", "978", "@SUM_VAL", 1D, "@N_REFER", "ПП-402-2")
+        Dim folder = Path.Combine(Path.GetTempPath(), "F402_XL_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Dim main = MainWindow()
+        Dim book As String = Nothing
+        Using answers = New ModalAnswers().Answer(Of Frm402ToExcel)(
+            Sub(f)
+                book = Path.Combine(folder, "0409402." & VK.ExcelExt)
+                f.tbPathToDOC.Text = book
+                f.ChkOpenInExcel.Checked = False
+                f.ChkIncludeHader.Checked = True
+                For i = 0 To f.ChkListVID_USLUG.Items.Count - 1
+                    f.ChkListVID_USLUG.SetItemChecked(i, False)
+                Next
+                For i = 0 To f.ChkListF402_KODOP.Items.Count - 1
+                    f.ChkListF402_KODOP.SetItemChecked(i, f.ChkListF402_KODOP.Items(i).ToString().Contains("11100"))
+                Next
+                f.btnRun.PerformClick()
+            End Sub)
+            Try
+                Run(main, "mnu402ExportExcel_Click")
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.True(answers.Texts.Count = 1 AndAlso answers.Texts(0).Contains("Экспорт данных успешно произведен"), String.Join(" | ", answers.Texts))
+        End Using
+        Dim cells As List(Of String)
+        Using workbook As New ClosedXML.Excel.XLWorkbook(book)
+            cells = workbook.Worksheet(1).CellsUsed().Select(Function(c) c.GetString()).ToList()
+        End Using
+        Directory.Delete(folder, True)
+        Assert.Contains("ПП-402-1", cells)
+        Assert.DoesNotContain("ПП-402-2", cells)
+    End Sub
+
+    ' 11.15 Currency-operations database to Excel: the chosen client's operations are written to the workbook and
+    ' its path kept in the settings.
+    <Fact>
+    Public Sub CurrencyOperationsDatabase_WritesTheClientsOperations()
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «База ВО»", "@NAMER_FOR_LIST", "ООО «База ВО»")
+        Dim other = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Чужой»", "@NAMER_FOR_LIST", "ООО «Чужой»")
+        Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@N_SCHET", "40702840100000000015", "@KODOP", "10100", "@SUMP", 500D)
+        Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", other, "@N_SCHET", "40702840100000000099", "@KODOP", "10100", "@SUMP", 9D)
+        Dim folder = Path.Combine(Path.GetTempPath(), "DBVO_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Dim main = MainWindow()
+        Dim book As String = Nothing
+        Using answers = New ModalAnswers().Answer(Of FrmDBValOper)(
+            Sub(f)
+                book = Path.Combine(folder, "dbvo." & VK.ExcelExt)
+                f.tbPathToDOC.Text = book
+                f.ChkOpenInExcel.Checked = False
+                Pick(f.cmbResidents, "ООО «База ВО»")
+                f.btnRun.PerformClick()
+            End Sub)
+            Try
+                Run(main, "mnuDatabaseVO_Click")
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.True(answers.Texts.Count = 1 AndAlso answers.Texts(0).Contains("Экспорт данных успешно произведен"), String.Join(" | ", answers.Texts))
+        End Using
+        Dim cells As List(Of String)
+        Using workbook As New ClosedXML.Excel.XLWorkbook(book)
+            cells = workbook.Worksheet(1).CellsUsed().Select(Function(c) c.GetString()).ToList()
+        End Using
+        Directory.Delete(folder, True)
+        Assert.Contains("40702840100000000015", cells)
+        Assert.DoesNotContain("40702840100000000099", cells)
+        Assert.Equal(book, GetPrivateIni(gAppName, "DB_VAL_OPER_EXCEL_PATH", gBCCASSETFileName))
+    End Sub
+
+    ' 11.37 Main information on an unregistered contract: the chosen client's contract reaches the report.
+    <Fact>
+    Public Sub UnregisteredContractReport_ShowsTheChosenContract()
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Без УК»", "@NAMER_FOR_LIST", "ООО «Без УК»")
+        Insert(db.ConnectionString(), "DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", client, "@N_KONTR", "НК-2026/5", "@D_KONTR", #3/2/2026#, "@VID_KONTR", "1")
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().Answer(Of FrmDOGOVOR_NOUK_REPORT)(
+            Sub(f)
+                Pick(f.cmbResidents, "ООО «Без УК»")
+                Pick(f.cmbDOG, "НК-2026/5")
+                f.BtnRun.PerformClick()
+            End Sub)
+            Try
+                Run(main, "mnuReportDOG_Click")
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.True(answers.Texts.Count = 0, String.Join(" | ", answers.Texts))
+        End Using
+        Dim shown = ShownText()
+        CloseViewers()
+        Assert.Contains("DOGOVOR_NOUK_REPORT", shown)
+        Assert.Contains("НК-2026/5", shown)
+    End Sub
+
+    ' 11.4 0409664 opening balances: the balances form for the month (as «Заполнить остатки на начало отчётного
+    ' периода» of the 0409664 forms opens it), «Добавить» a currency's balance; it is saved for that month and listed.
+    <Fact>
+    Public Sub F664OpeningBalances_AddsTheCurrencysBalanceForTheMonth()
+        Rows(db.ConnectionString(), "F664_TUNER_INSERT", "@YEAR", "2024", "@MONTH", "03", "@KVAL", "840", "@REST_BEGIN", 10D, "@TYPE_SCHET", DBNull.Value)
+        Dim listed = -1
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().
+            Answer(Of FrmTuner664)(
+                Sub(f)
+                    f.btnAdd.PerformClick()
+                    listed = Count_664_TUNER
+                End Sub).
+            Answer(Of FrmTuner664D)(
+                Sub(f)
+                    f.tbKVAL.Text = "756"
+                    f.tbREST.Text = "2500"
+                    f.btnSave.PerformClick()
+                End Sub)
+            Try
+                Tuner664_Year = "2024"
+                Tuner664_Month = "03"
+                Using form As New FrmTuner664()
+                    form.ShowDialog()
+                End Using
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.True(answers.Texts.Count = 1 AndAlso answers.Texts(0).Contains("Информация добавлена в базу данных"), String.Join(" | ", answers.Texts))
+        End Using
+        Dim saved = Rows(db.ConnectionString(), "F664_TUNER_SELECT", "@YEAR", "2024", "@MONTH", "03").Rows.Cast(Of DataRow)().Where(Function(r) CStr(r("KVAL")) = "756").ToList()
+        Assert.Single(saved)
+        Assert.Equal(2500D, Convert.ToDecimal(saved(0)("REST_BEGIN")))
+        Assert.True(listed >= 2)
+    End Sub
+
+    ' 11.9 0409402 → report: the month's calculated lines are shown in the report of that period (an empty form is
+    ' offered when the check finds the report not calculated).
+    <Fact>
+    Public Sub F402Report_ShowsTheMonthsLines()
+        Rows(db.ConnectionString(), "F402_ALL_INSERT", "@UID", BCCAS.Current.User.UID, "@YEAR", "2025", "@MONTH", "07", "@RAZDEL", "1",
+             "@REGNB", "1000/0000", "@KOD_VAL", "156", "@SUM_VAL", 42D, "@NAMER", "ООО «Отчёт 402»")
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().Answer(Of Frm402)(
+            Sub(f)
+                f.cmbYear.Text = "2025"
+                f.cmbMonth.SelectedIndex = 6
+                f.cmbFIO_ISPOLNITEL.Text = "Сидоров С.С."
+                f.btnPrint.PerformClick()
+            End Sub)
+            answers.Yes = True
+            Try
+                Run(main, "mnu402_Click")
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.True(answers.Texts.All(Function(t) t.Contains("Отобразить пустую печатную форму")), String.Join(" | ", answers.Texts))
+        End Using
+        Dim shown = ShownText()
+        CloseViewers()
+        Assert.Contains("F402_PRINT_SELECT", shown)
+        Assert.Contains("ООО «Отчёт 402»", shown)
+    End Sub
+
+    ' 11.39 Additional: UK as of a date, automatic mode: the saved settings (UK kinds, folder) are those the form
+    ' shows when opened again.
+    <Fact>
+    Public Sub UKByDateAutoSettings_AreKeptWhenSaved()
+        Dim folder = Path.Combine(Path.GetTempPath(), "PS_BY_DATE_" & Guid.NewGuid().ToString("N"))
+        Dim shownAgain As Object() = Nothing
+        Dim opened = 0
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().Answer(Of FrmOTCHET_PS_BY_DATE)(
+            Sub(f)
+                opened += 1
+                If opened = 1 Then
+                    f.TabMode.SelectedTab = f.TabAuto
+                    f.ChkTimeRun.Checked = False
+                    f.chkPS_MOD_AUTO.Checked = False
+                    f.chkPS_CLOSE_AUTO.Checked = True
+                    f.tbPathToFile_AUTO.Text = folder
+                    f.btnSaveTuner.PerformClick()
+                Else
+                    shownAgain = {f.chkPS_MOD_AUTO.Checked, f.chkPS_CLOSE_AUTO.Checked, f.tbPathToFile_AUTO.Text}
+                End If
+            End Sub)
+            Try
+                Run(main, "mnuListPS_By_Date_Click")
+                Run(main, "mnuListPS_By_Date_Click")
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.True(answers.Texts.Count = 1 AndAlso answers.Texts(0).Contains("Настройки для режима автоматического формирования отчёта сохранены"), String.Join(" | ", answers.Texts))
+        End Using
+        Directory.Delete(folder)
+        Assert.Equal(New Object() {False, True, folder}, shownAgain)
+    End Sub
+
+    ' 12.25-12.27 321-П monitoring: the grids' colour legends; the legend of the list not yet sent has only the
+    ' colour of operations the system recommends.
+    <Fact>
+    Public Sub Legend321P_ShowsTheColoursOfEachGrid()
+        Dim monitor As String() = Nothing, notSend As String() = Nothing
+        Using form As New Frm321P(), answers = New ModalAnswers().Answer(Of FrmLegenda321P)(
+            Sub(f)
+                Dim shown = {f.lblRed, f.lblBlue, f.lblGreen}.Where(Function(l) l.Visible).Select(Function(l) l.Text).ToArray()
+                If monitor Is Nothing Then monitor = shown Else notSend = shown
+            End Sub)
+            Run(form, "MnuShowLegMonitor_Click")
+            Run(form, "MnuShowLegNotSend_Click")
+            Assert.Empty(answers.Texts)
+        End Using
+        Assert.Equal(3, monitor.Length)
+        Assert.Equal({"Операция рекомендована системой"}, notSend)
+    End Sub
+
+    ' 13.3, 13.11, 13.36, 14.17 4512-У, 788-П and 172-У journals and receipt forms: «Условные обозначения» opens the legend
+    ' of the colours, the journal details naming the kind of message they list.
+    <Fact>
+    Public Sub ExchangeJournalLegends_OpenFromTheirForms()
+        Dim details As New List(Of String), opened As New List(Of String)
+        Using answers = New ModalAnswers().
+            Answer(Of FrmLegenda4512U_JOURNAL_DETAILS)(Sub(f) details.Add(f.lblGreen.Text)).
+            Answer(Of FrmLegenda4512U_JOURNAL)(Sub(f) opened.Add(f.Text)).
+            Answer(Of FrmLegenda4512U_KVIT)(Sub(f) opened.Add(f.lblBlack.Text))
+            For Each form As Form In {New Frm172U_ES_JOURNAL_DETAILS(), New Frm4512U_ESVT_JOURNAL_DETAILS(), New Frm4512U_ECVT_JOURNAL(), New Frm788P_ES_ARJ_KVIT()}
+                Using form
+                    Run(form, "MnuShowLeg_Click")
+                End Using
+            Next
+            Assert.Empty(answers.Texts)
+        End Using
+        Assert.Equal(2, details.Count)
+        Assert.StartsWith("ЭС ", details(0))
+        Assert.StartsWith("ЭСВТ ", details(1))
+        Assert.Equal({"Условные обозначения", "Квитанция: сообщение принято"}, opened)
+    End Sub
+
+End Class
