@@ -85,6 +85,7 @@ Public Class SqlStore
     Public Function [Call](name As String, args As List(Of SqlArg)) As CallResult
         SyncLock gate
             Dim res As New CallResult()
+            If name = "RESIDENTS_MOVE_REKVIZIT_TO_UK" Then Return MoveRequisitesToUK(args)
             If CallFunction(name, args, res) Then Return res
             If name = "DOCUMENTS_CLOSE_OPEN" Then Return CloseOpenDocuments(args)
             If name.EndsWith("_SAVE_VALUE") Then Return SaveValue(name.Substring(0, name.Length - "_SAVE_VALUE".Length), args)
@@ -173,7 +174,26 @@ Public Class SqlStore
                     Next
                     If rows.Count > 0 Then Save()
                     current = rows.FirstOrDefault()
+                    ' A row named by a key the caller gives, not a number handed out here (a calendar day), is made when missing.
+                    If current Is Nothing AndAlso verb = "UPDATE" AndAlso key IsNot Nothing AndAlso Not key.EndsWith("ID", StringComparison.OrdinalIgnoreCase) AndAlso
+                       passed.ContainsKey(key) AndAlso Not TypeOf passed(key) Is DBNull Then
+                        current = New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+                        For Each kv In passed.Where(Function(x) Not IsStatus(x.Key))
+                            current(kv.Key) = kv.Value
+                        Next
+                        AddRow(tableName, t, current)
+                    End If
             End Select
+
+            ' An electronic copy's NAME_PATH_URL, as its lists show it: the path or URL, else the name of the file kept here.
+            If tableName = "GRAFIC_FILES" AndAlso res.Sets.Count > 0 Then
+                Dim url = res.Sets(0).Columns.IndexOf("NAME_PATH_URL"), p = res.Sets(0).Columns.IndexOf("PATH"), n = res.Sets(0).Columns.IndexOf("NAME_FILE")
+                If url >= 0 AndAlso p >= 0 AndAlso n >= 0 Then
+                    For Each row In res.Sets(0).Rows
+                        If TypeOf row(url) Is DBNull Then row(url) = If(TypeOf row(p) Is DBNull, row(n), row(p))
+                    Next
+                End If
+            End If
 
             ' Every other result set, and every set of the other verbs, is one row of the status answer.
             Dim firstExtra = If(verb = "SELECT" OrElse verb = "SEL" OrElse verb = "DEF", 1, 0)
@@ -238,6 +258,8 @@ Public Class SqlStore
         For Each kv In passed
             If kv.Key.Equals("UID", StringComparison.OrdinalIgnoreCase) Then Continue For
             If TypeOf kv.Value Is DBNull OrElse kv.Value Is Nothing OrElse TdsType.ToText(kv.Value) = "" Then Continue For
+            ' The net number 000 is the operator who sees every client's records.
+            If kv.Key.Equals("NSET", StringComparison.OrdinalIgnoreCase) AndAlso TdsType.ToText(kv.Value).Trim() = "000" Then Continue For
             If Not t.Columns.Contains(kv.Key, StringComparer.OrdinalIgnoreCase) Then Continue For
             ' An id of 0 is the report filters' «все» (keys start at 1): it matches all.
             If kv.Key.EndsWith("_ID", StringComparison.OrdinalIgnoreCase) AndAlso Normal(kv.Value) = "0" Then Continue For
@@ -363,6 +385,34 @@ Public Class SqlStore
         rs.Columns.Add("RC")
         rs.Rows.Add(New Object() {0})
         res.Sets.Add(rs)
+        Return res
+    End Function
+
+    ''' <summary>RESIDENTS_MOVE_REKVIZIT_TO_UK: the client's requisites copied into its UK (PS) open for editing, with
+    ''' @PRIZ 1 only those on register (no D_CLOSE); @UCOUNT the number updated.</summary>
+    Private Function MoveRequisitesToUK(args As List(Of SqlArg)) As CallResult
+        Dim passed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+        For Each a In args
+            passed(a.Name) = a.Value
+        Next
+        Dim residents As Table = Nothing, ps As Table = Nothing, count = 0
+        Dim client = If(tables.TryGetValue("RESIDENTS", residents), residents.Rows.FirstOrDefault(Function(r) Normal(Cell(r, "RESIDENT_ID")) = Normal(passed("RESIDENT_ID"))), Nothing)
+        If client IsNot Nothing AndAlso tables.TryGetValue("PS", ps) Then
+            For Each r In ps.Rows.Where(Function(x) Normal(Cell(x, "RESIDENT_ID")) = Normal(passed("RESIDENT_ID")) AndAlso TypeOf Cell(x, "PR_CLOSE") Is DBNull AndAlso
+                                                   (Normal(passed("PRIZ")) <> "1" OrElse TypeOf Cell(x, "D_CLOSE") Is DBNull))
+                For Each c In {"NAMER", "INN", "KPP", "OGRN", "DGR", "SUB", "REGION", "CITY", "PUNKT", "STREET", "HOUSE", "KORPUS", "OFFICE"}
+                    r(c) = Cell(client, c) : AddColumn(ps, c)
+                Next
+                count += 1
+            Next
+            Save()
+        End If
+        Dim res As New CallResult()
+        Dim rs As New ResultSet()
+        rs.Columns.Add("RC")
+        rs.Rows.Add(New Object() {0})
+        res.Sets.Add(rs)
+        res.Outputs("UCOUNT") = count
         Return res
     End Function
 
