@@ -1,0 +1,77 @@
+' Group 13 of notes/jobs.md: exchange with the Bank of Russia (4512-У, 6406-У, 4498-У, 788-П), through the main
+' window's menu handlers and the forms they open. The four 4512-У kinds (ЭСВТ, ЭСКР, ЭКВТ, ЭККР) and the two 788-П
+' exchanges repeat one path each (build messages, build archive, journal, receive replies): one kind is tested
+' per path.
+Imports System.IO
+Imports System.Reflection
+
+<Collection("Database")>
+Public Class Jobs13_CbExchangeTests
+    Private ReadOnly db As DatabaseFixture
+
+    Public Sub New(db As DatabaseFixture)
+        Me.db = db
+    End Sub
+
+    ''' <summary>A private field of a form (its data sets).</summary>
+    Private Shared Function Field(Of T)(target As Object, name As String) As T
+        Return CType(target.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(target), T)
+    End Function
+
+    Private Shared Function NewFolder() As String
+        Dim folder = Path.Combine(Path.GetTempPath(), "cb13_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Return folder
+    End Function
+
+    ''' <summary>A client with one registered contract (УК) whose number is new.</summary>
+    Private Function ClientWithUk(ByRef nPs As String, ByRef psID As Integer) As Integer
+        Dim name = "ООО «ЦБ " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@INN", "7701000013")
+        nPs = (New Random().Next(10000000, 99999999)).ToString() & "/1000/0000/1/1"
+        psID = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", nPs, "@NAMER", name,
+                      "@D_PS", New Date(2024, 2, 1), "@PRIZ_138", "2", "@IS_CONTRACT", 1)
+        ' Its non-resident partner, and the contract's registration with this bank (its first transfer row).
+        Insert(db.ConnectionString(), "IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", client, "@NAMEP", "Partner GmbH", "@KODS", "276", "@NAMES", "ГЕРМАНИЯ")
+        Insert(db.ConnectionString(), "PS_PEREVOD_INSERT", "@PEREVOD_ID", "@RESIDENT_ID", client, "@PS_ID", psID, "@REGNB", "1000/0000",
+               "@D_OFORM_PEREVOD", New Date(2024, 2, 1))
+        Return client
+    End Function
+
+    ' 13.1 4512-У → ЭСВТ → Формирование электронных сообщений по УК: the client's UK is listed, chosen, and its ЭСВТ
+    ' is written to the folder with a protocol. (13.5 ЭСКР, 13.9 ЭКВТ, 13.13 ЭККР take the same path.)
+    <Fact>
+    Public Sub Esvt_BuildsTheMessageOfTheChosenUk()
+        Dim nPs As String = Nothing, psID As Integer
+        Dim client = ClientWithUk(nPs, psID)
+        Dim folder = NewFolder(), protocols = NewFolder()
+        Dim listed As New List(Of String)
+        Dim main = MainWindow()
+        Dim keptProtocols = Common.gPathProtokol
+        Common.gPathProtokol = protocols
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm4512U_ESVT)(
+                Sub(f)
+                    Dim residents = Field(Of DataSet)(f, "DS_Residents").Tables(0).Rows.Cast(Of DataRow).ToList()
+                    f.cmbResidents.SelectedIndex = residents.FindIndex(Function(r) CInt(r("RESIDENT_ID")) = client) + 1
+                    f.TbFilePath.Text = folder
+                    f.btnSelect.PerformClick()
+                    Dim list = Field(Of DataSet)(f, "DSXml").Tables(0)
+                    listed.AddRange(list.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("N_PS"))))
+                    f.btnSelectAll.PerformClick()
+                    f.btnMakeXML.PerformClick()
+                End Sub)
+                Run(main, "mnuESVT_Make_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Сформированы электронные сообщения ( ЭСВТ )"))
+            End Using
+            Assert.Equal({nPs}, listed)
+            Dim xml = File.ReadAllText(Path.Combine(folder, VK.MakeXMlFileName_138(nPs)), Text.Encoding.GetEncoding(1251))
+            Assert.Contains("<Pasport>" & nPs & "</Pasport>", xml)
+            Assert.Contains(nPs, File.ReadAllText(Directory.GetFiles(protocols, "ESVT*.txt").Single(), Text.Encoding.Default))
+        Finally
+            CloseMainWindow()
+            Common.gPathProtokol = keptProtocols
+        End Try
+    End Sub
+
+End Class
