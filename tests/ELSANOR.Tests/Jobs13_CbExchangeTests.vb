@@ -74,4 +74,40 @@ Public Class Jobs13_CbExchangeTests
         End Try
     End Sub
 
+    ' 13.3 4512-У → ЭСВТ → Журнал регистрации архивных файлов: the registered archive is listed; marked «Принят» with
+    ' the CB's notice file, which is stored with it. (13.7, 13.11, 13.15 and the 788-П journals 13.31, 13.35 take
+    ' the same path.)
+    <Fact>
+    Public Sub EsvtJournal_StoresTheArchivesStatusAndNotice()
+        ReadBCCASSET()
+        Dim arj = "AE_" & Guid.NewGuid().ToString("N").Substring(0, 8) & ".ARJ"
+        Dim id = Insert(db.ConnectionString(), "U4512_ESVT_INSERT", "@FILE_ID", "@NUM_F", 1, "@DATE_F", Common.gBaseDate.Date,
+                        "@DATE_O", Common.gBaseDate.Date, "@ARJFILENAME", arj, "@ARJFILEPATH", Path.GetTempPath(), "@PR_KVITOK", "0")
+        Dim notice = Path.Combine(NewFolder(), "UV_" & arj & ".xml")
+        File.WriteAllText(notice, "<?xml version=""1.0""?><Уведомление/>")
+        Dim listed As New List(Of String)
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().Answer(Of Frm4512U_ESVT_JOURNAL)(
+            Sub(f)
+                Dim rows = Field(Of DataSet)(f, "DS").Tables(0).Rows.Cast(Of DataRow).ToList()
+                listed.AddRange(rows.Select(Function(r) CStr(r("ARJFILENAME"))))
+                f.GridDoc.CurrentRowIndex = rows.FindIndex(Function(r) CInt(r("FILE_ID")) = id)
+                f.cmbPR_KVITOK.SelectedIndex = 1
+                f.tbReplyFile.Text = notice
+                f.btnSave.PerformClick()
+            End Sub)
+            Try
+                Run(main, "mnuESVT_Journal_Click")
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.Contains(answers.Texts, Function(t) t.Contains("Изменения внесены в базу данных."))
+        End Using
+        Assert.Contains(arj, listed)
+        Dim saved = Rows(db.ConnectionString(), "U4512_ESVT_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CInt(r("FILE_ID")) = id)
+        Assert.Equal("1", CStr(saved("PR_KVITOK")))
+        Assert.Equal(Path.GetFileName(notice), CStr(saved("REPLY_FILENAME")))
+        Assert.Equal(File.ReadAllBytes(notice), CType(saved("REPLY"), Byte()).Take(CInt(New FileInfo(notice).Length)).ToArray())
+    End Sub
+
 End Class
