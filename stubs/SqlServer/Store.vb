@@ -50,7 +50,7 @@ Public Class SqlStore
             End If
             procs(f(0)) = p
             Dim ent = If(p.Table <> "", p.Table, Split(f(0)).Item1)
-            If p.Key <> "" AndAlso ent <> "" Then keys(ent) = p.Key
+            If p.Key <> "" AndAlso ent <> "" AndAlso Not keys.ContainsKey(ent) Then keys(ent) = p.Key
         Next
         If File.Exists(DataFile) Then
             tables = Load(File.ReadAllLines(DataFile, Encoding.UTF8))
@@ -96,6 +96,8 @@ Public Class SqlStore
             Next
             Dim key As String = Nothing
             If tableName <> "" Then keys.TryGetValue(tableName, key)
+            ' A change whose line names its own key (a receipt finds its archive by file name) looks the row up by it.
+            If info.Key <> "" AndAlso verb <> "INSERT" Then key = info.Key
             Dim t As Table = Nothing
             If tableName <> "" AndAlso Not tables.TryGetValue(tableName, t) Then t = New Table()
             Dim current As Dictionary(Of String, Object) = Nothing

@@ -110,4 +110,43 @@ Public Class Jobs13_CbExchangeTests
         Assert.Equal(File.ReadAllBytes(notice), CType(saved("REPLY"), Byte()).Take(CInt(New FileInfo(notice).Length)).ToArray())
     End Sub
 
+    ' 13.4 4512-У → ЭСВТ → Приём уведомлений о принятии (непринятии) архивных файлов: the CB's notice in the notices
+    ' folder is read, its archive marked accepted with the notice stored, and the notice moved into the dated
+    ' folder. (13.8, 13.12, 13.16 and the 788-П receptions 13.32, 13.36 take the same path.)
+    <Fact>
+    Public Sub EsvtNotice_MarksTheArchiveAccepted()
+        ReadBCCASSET()
+        Dim arj = "AE_" & Guid.NewGuid().ToString("N").Substring(0, 8) & ".ARJ"
+        Dim id = Insert(db.ConnectionString(), "U4512_ESVT_INSERT", "@FILE_ID", "@NUM_F", 1, "@DATE_F", New Date(2026, 12, 10),
+                        "@ARJFILENAME", arj, "@ARJFILEPATH", Path.GetTempPath(), "@PR_KVITOK", "0")
+        Dim folder = NewFolder()
+        Dim notice = Path.Combine(folder, "UVPSEI_" & arj & ".xml")
+        File.WriteAllText(notice, "<?xml version=""1.0"" encoding=""windows-1251""?><UV><ARH>" & arj & "</ARH><REZ_ARH>принят</REZ_ARH>" &
+                          "<DATE_ARH>10/12/2026</DATE_ARH><DATE_UV>11/12/2026</DATE_UV><TIME_UV>10:15:30</TIME_UV><SIZE_ARH>1024</SIZE_ARH>" &
+                          "<OPER>ЦБ</OPER><TEL_OPER>1</TEL_OPER></UV>", Text.Encoding.GetEncoding(1251))
+        Dim main = MainWindow()
+        Dim kept = Common.gPathToESC4512U_UVED
+        Common.gPathToESC4512U_UVED = folder
+        Dim moved As String = Nothing
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm4512U_ESVT_ARJ_KVIT)(
+                Sub(f)
+                    moved = Path.Combine(folder, f.tbNewDirectory.Text, Path.GetFileName(notice))
+                    f.btnSaveKvitok.PerformClick()
+                End Sub)
+                Run(main, "mnuESVT_UV_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Приём уведомлений осуществлён успешно."))
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathToESC4512U_UVED = kept
+        End Try
+        Dim saved = Rows(db.ConnectionString(), "U4512_ESVT_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CInt(r("FILE_ID")) = id)
+        Assert.Equal("1", CStr(saved("PR_KVITOK")))
+        Assert.Equal(New Date(2026, 12, 11, 10, 15, 30), CDate(saved("D_REPLY")))
+        Assert.Equal(Path.GetFileName(notice), CStr(saved("REPLY_FILENAME")))
+        Assert.False(File.Exists(notice))
+        Assert.True(File.Exists(moved))
+    End Sub
+
 End Class
