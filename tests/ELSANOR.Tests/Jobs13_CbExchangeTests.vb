@@ -149,4 +149,38 @@ Public Class Jobs13_CbExchangeTests
         Assert.True(File.Exists(moved))
     End Sub
 
+    ' 13.27 4498-У → Настройка → Настройка перечня нарушений: a norm added through its editor is listed.
+    <Fact>
+    Public Sub ViolationNorms_AddedNormIsListed()
+        Dim act = "Инструкция " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim listed As New List(Of String)
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().
+            Answer(Of Frm4498U_TYPES_VIOLATIONS)(
+                Sub(f)
+                    f.tbNAME_REGULATORY_ACT.Text = act
+                    f.tbD_ACCEPT_AKT.Text = "16.08.2017"
+                    f.tbN_ACCEPT_AKT.Text = "181-И"
+                    f.tbPARAGRAPH_NUMBER.Text = "5.7"
+                    Run(f, "FillN_PUNKT")
+                    f.BtnAdd.PerformClick()
+                End Sub).
+            Answer(Of Frm4498U_List_TYPES_VIOLATIONS)(
+                Sub(f)
+                    f.BtnAdd.PerformClick()
+                    listed.AddRange(f.GridList.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("NAME_REGULATORY_ACT").Value)))
+                End Sub)
+            Try
+                Run(main, "mnu4498U_Types_Violations_Click")
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.Contains(answers.Texts, Function(t) t.Contains("Норма нормативного правового акта добавлена в базу данных."))
+        End Using
+        Assert.Contains(act, listed)
+        Dim norm = Rows(db.ConnectionString(), "TYPES_VIOLATIONS_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CStr(r("NAME_REGULATORY_ACT")) = act)
+        Assert.Equal("5.7", CStr(norm("N_PUNKT")))
+        Assert.Equal(New Date(2017, 8, 16), CDate(norm("D_ACCEPT_AKT")))
+    End Sub
+
 End Class
