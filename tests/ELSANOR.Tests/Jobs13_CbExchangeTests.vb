@@ -183,4 +183,33 @@ Public Class Jobs13_CbExchangeTests
         Assert.Equal(New Date(2017, 8, 16), CDate(norm("D_ACCEPT_AKT")))
     End Sub
 
+    ' 13.28 4498-У → Настройка → Настройка выявления нарушений: the automatic mode's checks go to the settings file and
+    ' the date options to the database.
+    <Fact>
+    Public Sub ViolationDetectionSettings_AreSaved()
+        Dim check As Boolean, moveDate As Boolean
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().Answer(Of Frm4498U_Tuner)(
+            Sub(f)
+                f.chk138_2_3.Checked = Not f.chk138_2_3.Checked
+                f.chkDATE_CHECK_MOVE_TO_NEAR_WORK_DAY.Checked = Not f.chkDATE_CHECK_MOVE_TO_NEAR_WORK_DAY.Checked
+                check = f.chk138_2_3.Checked
+                moveDate = f.chkDATE_CHECK_MOVE_TO_NEAR_WORK_DAY.Checked
+                f.btnSave.PerformClick()
+            End Sub)
+            Try
+                Run(main, "mnu4498U_Tuner_Click")
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.Contains(answers.Texts, Function(t) t.Contains("для режима автоматического выявления нарушений, выполнено."))
+        End Using
+        Assert.Equal(If(check, "1", "0"), INIFILES.GetPrivateIni(Common.gAppName, "I_138_2_3", Common.gBCCASSETFileName))
+        Assert.Equal(If(moveDate, "1", "0"), CStr(Rows(db.ConnectionString(), "TUNER_DATA_SELECT_BY_NAME", "@P_NAME", "DATE_CHECK_MOVE_TO_NEAR_WORK_DAY").Rows(0)("P_VALUE")))
+        Assert.Equal("0", CStr(Rows(db.ConnectionString(), "TUNER_DATA_SELECT_BY_NAME", "@P_NAME", "DATE_VIOLATION_MOVE_TO_NEAR_WORK_DAY").Rows(0)("P_VALUE")))
+        ' The check as it was, for the other tests.
+        INIFILES.SetPrivateIni(Common.gAppName, "I_138_2_3", If(check, "0", "1"), Common.gBCCASSETFileName)
+        [GLOBAL].bln138_2_3_AUTO = Not check
+    End Sub
+
 End Class
