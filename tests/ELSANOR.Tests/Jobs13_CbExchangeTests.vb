@@ -212,4 +212,44 @@ Public Class Jobs13_CbExchangeTests
         [GLOBAL].bln138_2_3_AUTO = Not check
     End Sub
 
+    ' 13.9 4512-У → ЭКВТ → Формирование электронных сообщений c копиями документов по УК: the chosen e-copy of the UK's
+    ' document is written under its 4512-У name and the name kept with the copy. (13.13 ЭККР takes the same path.)
+    <Fact>
+    Public Sub Ecvt_WritesTheChosenElectronicCopy()
+        Dim nPs As String = Nothing, psID As Integer
+        Dim client = ClientWithUk(nPs, psID)
+        Dim pdf = Text.Encoding.ASCII.GetBytes("%PDF-1.4 copy of the contract")
+        ' An e-copy stored in the database (TYPE_SAVE 2) of the UK's contract, as the list of 4512-У copies shows it.
+        Dim filesID = Insert(db.ConnectionString(), "GRAFIC_FILES_INSERT", "@FILES_ID", "@RESIDENT_ID", client, "@TYPE_SAVE", 2,
+                             "@NAME_FILE", "contract.pdf", "@EXTENSION", "pdf", "@PIC", pdf, "@N_PS", nPs, "@DOCUMENT_DATE", New Date(2024, 1, 15),
+                             "@DOCUMENT_NUMBER", "K-1", "@DOCUMENT_PART_NUMBER", 1, "@DOCUMENT_EXT", "pdf")
+        Dim folder = NewFolder(), protocols = NewFolder()
+        Dim main = MainWindow()
+        Dim keptProtocols = Common.gPathProtokol
+        Common.gPathProtokol = protocols
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm4512U_ECVT)(
+                Sub(f)
+                    Dim residents = Field(Of DataSet)(f, "DS_Residents").Tables(0).Rows.Cast(Of DataRow).ToList()
+                    f.cmbResidents.SelectedIndex = residents.FindIndex(Function(r) CInt(r("RESIDENT_ID")) = client) + 1
+                    f.TbFilePath.Text = folder
+                    f.tbD_BEG.Text = "01.01.2024"
+                    f.btnSelect.PerformClick()
+                    f.btnSelectAll.PerformClick()
+                    f.btnMakeEC.PerformClick()
+                End Sub)
+                Run(main, "mnuECVT_Make_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Сформированы электронные сообщения ( ЭКВТ )"))
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathProtokol = keptProtocols
+        End Try
+        Dim name = VK.MakeECFileName(nPs, "0000", "20240115", "000001", "pdf")
+        Assert.Equal(pdf, File.ReadAllBytes(Path.Combine(folder, name)))
+        Dim copy = Rows(db.ConnectionString(), "GRAFIC_FILES_SELECT_BY_ID", "@RESIDENT_ID", client, "@FILES_ID", filesID).Rows(0)
+        Assert.Equal(name, CStr(copy("EC4512U")))
+        Assert.Contains(name, File.ReadAllText(Directory.GetFiles(protocols, "ECVT*.txt").Single(), Text.Encoding.Default))
+    End Sub
+
 End Class
