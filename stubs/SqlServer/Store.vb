@@ -82,6 +82,7 @@ Public Class SqlStore
             Dim res As New CallResult()
             If CallFunction(name, args, res) Then Return res
             If name = "DOCUMENTS_CLOSE_OPEN" Then Return CloseOpenDocuments(args)
+            If name.EndsWith("_DEF_NUM_F") Then Return NextFileNumber(name.Substring(0, name.Length - "_DEF_NUM_F".Length), args)
             Dim info As ProcInfo = Nothing
             procs.TryGetValue(name, info)
             If info Is Nothing Then info = New ProcInfo With {.Table = ""}
@@ -273,6 +274,25 @@ Public Class SqlStore
         Dim rs As New ResultSet()
         rs.Columns.Add("RC")
         rs.Rows.Add(New Object() {0})
+        res.Sets.Add(rs)
+        Return res
+    End Function
+
+    ''' <summary>*_DEF_NUM_F: the next free number of an archive file (NUM_F) among the archives of the passed day.</summary>
+    Private Function NextFileNumber(entity As String, args As List(Of SqlArg)) As CallResult
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim t As Table = Nothing
+        Dim last = 0L
+        If tables.TryGetValue(entity, t) Then
+            For Each r In t.Rows.Where(Function(x) Matches(x, passed, t))
+                Dim n As Long
+                If Long.TryParse(Normal(Cell(r, "NUM_F")), n) Then last = Math.Max(last, n)
+            Next
+        End If
+        Dim res As New CallResult()
+        Dim rs As New ResultSet()
+        rs.Columns.Add("NUM_F")
+        rs.Rows.Add(New Object() {CInt(last + 1)})
         res.Sets.Add(rs)
         Return res
     End Function

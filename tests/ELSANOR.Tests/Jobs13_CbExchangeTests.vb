@@ -252,4 +252,47 @@ Public Class Jobs13_CbExchangeTests
         Assert.Contains(name, File.ReadAllText(Directory.GetFiles(protocols, "ECVT*.txt").Single(), Text.Encoding.Default))
     End Sub
 
+    ' 13.2 4512-У → ЭСВТ → Формирование архивных файлов: the signed messages are listed; without the archiver ARJ32.EXE
+    ' (a Windows program, not shipped) the programme says where it looked and registers no archive. (13.6, 13.10,
+    ' 13.14 and the 788-П archives 13.30, 13.34 take the same path.)
+    <Fact>
+    Public Sub EsvtArchive_WithoutTheArchiverIsNotMade()
+        Dim nPs = (New Random().Next(10000000, 99999999)).ToString() & "/1000/0000/1/1"
+        Dim messages = NewFolder(), archives = NewFolder(), protocols = NewFolder()
+        ReadBCCASSET()
+        Dim message = Path.Combine(messages, VK.MakeXMlFileName_138(nPs))
+        File.WriteAllText(message, "<TRANSPORT/>")
+        Dim before = Rows(db.ConnectionString(), "U4512_ESVT_SELECT").Rows.Count
+        Dim listed As New List(Of String)
+        Dim main = MainWindow()
+        Dim kept = {Common.gPathToESC4512U_KA_Secret, Common.gPathToESC4512U_ARJ, Common.gPathProtokol}
+        Common.gPathToESC4512U_KA_Secret = messages
+        Common.gPathToESC4512U_ARJ = archives
+        Common.gPathProtokol = protocols
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm4512U_ESVT_ARJ)(
+                Sub(f)
+                    listed.AddRange(Field(Of DataSet)(f, "DSXml").Tables(0).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("FileName"))))
+                    f.cmbFIO.Text = "Иванов И.И."
+                    f.tbDOLGNOST.Text = "Начальник отдела"
+                    f.tbTELEFON.Text = "100-00-00"
+                    f.btnSelectAll.PerformClick()
+                    f.btnMakeFile.PerformClick()
+                End Sub)
+                answers.Yes = True
+                Run(main, "mnuESVT_Arj_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Не найден файл") AndAlso t.Contains("ARJ32.EXE"))
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Архивный файл не сформирован."))
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathToESC4512U_KA_Secret = kept(0)
+            Common.gPathToESC4512U_ARJ = kept(1)
+            Common.gPathProtokol = kept(2)
+        End Try
+        Assert.Equal({Path.GetFileName(message)}, listed)
+        Assert.Empty(Directory.GetFiles(archives))
+        Assert.Equal(before, Rows(db.ConnectionString(), "U4512_ESVT_SELECT").Rows.Count)
+    End Sub
+
 End Class
