@@ -13,9 +13,11 @@ Public Class Jobs13_CbExchangeTests
         Me.db = db
     End Sub
 
-    ''' <summary>A private field of a form (its data sets).</summary>
+    ''' <summary>A private field of a form (its data sets), or a private control.</summary>
     Private Shared Function Field(Of T)(target As Object, name As String) As T
-        Return CType(target.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(target), T)
+        Dim f = target.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance)
+        If f IsNot Nothing Then Return CType(f.GetValue(target), T)
+        Return CType(target.GetType().GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(target), T)
     End Function
 
     Private Shared Function NewFolder() As String
@@ -27,7 +29,7 @@ Public Class Jobs13_CbExchangeTests
     ''' <summary>A client with one registered contract (УК) whose number is new.</summary>
     Private Function ClientWithUk(ByRef nPs As String, ByRef psID As Integer) As Integer
         Dim name = "ООО «ЦБ " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
-        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@INN", "7701000013")
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@INN", "7701000013", "@TYPE", "U")
         nPs = (New Random().Next(10000000, 99999999)).ToString() & "/1000/0000/1/1"
         psID = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", nPs, "@NAMER", name,
                       "@D_PS", New Date(2024, 2, 1), "@PRIZ_138", "2", "@IS_CONTRACT", 1)
@@ -293,6 +295,41 @@ Public Class Jobs13_CbExchangeTests
         Assert.Equal({Path.GetFileName(message)}, listed)
         Assert.Empty(Directory.GetFiles(archives))
         Assert.Equal(before, Rows(db.ConnectionString(), "U4512_ESVT_SELECT").Rows.Count)
+    End Sub
+
+    ' 13.21 4498-У → Выявление нарушений: detection for the chosen period is run and its violations listed, those of
+    ' another period not.
+    <Fact>
+    Public Sub Violations_DetectionListsThePeriodsViolations()
+        Dim nPs As String = Nothing, psID As Integer
+        Dim client = ClientWithUk(nPs, psID)
+        Dim listed As New List(Of Integer)
+        Dim ids As New List(Of Integer)
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().Answer(Of Frm4498U)(
+            Sub(f)
+                Dim year = Field(Of ComboBox)(f, "cmbYear").Text
+                Dim month = (Field(Of ComboBox)(f, "cmbMonth").SelectedIndex + 1).ToString("00")
+                Dim decade = Field(Of ComboBox)(f, "cmbDecade").SelectedIndex + 1
+                For Each period In {month, If(month = "01", "02", "01")}
+                    ids.Add(Insert(db.ConnectionString(), "VIOLATIONS_INSERT", "@VIOLATION_ID", "@YEAR", year, "@MONTH", period, "@DECADE", decade,
+                                   "@RESIDENT_ID", client, "@PS_ID", psID, "@DATE_VIOLATION", New Date(2024, 3, 1), "@KOD_VAL", "840",
+                                   "@SUM_VIOLATION", 1000D, "@N_ACCEPT_AKT", "181-И", "@N_PUNKT", "5.7", "@NAMER", "ООО", "@VIOLATION_NPP", 1))
+                Next
+                f.BtnRunFilter.PerformClick()
+                Dim grid = Field(Of DataGridView)(f, "GridVIOL")
+                listed.AddRange(grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("VIOLATION_ID").Value)))
+            End Sub)
+            answers.Yes = True
+            Try
+                Run(main, "mnu4498_Make_ES_EVBK_ESPD_Click")
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("Ошибка при выполнении"))
+        End Using
+        Assert.Contains(ids(0), listed)
+        Assert.DoesNotContain(ids(1), listed)
     End Sub
 
 End Class

@@ -415,6 +415,8 @@ Namespace BCCAS.Data
 
 #Region "Drawing and the user's actions"
 
+        Private _coloring As Boolean
+
         Protected Overrides Sub OnCellFormatting(e As DataGridViewCellFormattingEventArgs)
             If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 Then
                 Dim column As GridViewTextBoxColumn = TryCast(Columns(e.ColumnIndex), GridViewTextBoxColumn)
@@ -426,9 +428,15 @@ Namespace BCCAS.Data
                         e.FormattingApplied = True
                     End If
                 End If
-                If GetRowColor IsNot Nothing Then
-                    Dim color As Color = GetRowColor(e.RowIndex)
-                    If Not color.IsEmpty Then e.CellStyle.BackColor = color
+                ' The row's text colour (the legend's); the caller reads other cells of the row, whose formatting comes back here.
+                If GetRowColor IsNot Nothing AndAlso Not _coloring Then
+                    _coloring = True
+                    Try
+                        Dim color As Color = GetRowColor(e.RowIndex)
+                        If Not color.IsEmpty Then e.CellStyle.ForeColor = color
+                    Finally
+                        _coloring = False
+                    End Try
                 End If
                 If IsChosenRow(e.RowIndex) Then
                     e.CellStyle.BackColor = ChosenBackColor
