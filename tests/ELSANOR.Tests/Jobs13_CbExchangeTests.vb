@@ -332,4 +332,58 @@ Public Class Jobs13_CbExchangeTests
         Assert.DoesNotContain(ids(1), listed)
     End Sub
 
+    ' 13.22 Выявление нарушений → «Добавить» → «Добавить нарушение»: a violation entered by hand for the client, with the
+    ' norm picked from the list of norms, is saved for the chosen period and listed.
+    <Fact>
+    Public Sub Violations_AddedByHandIsSavedAndListed()
+        Dim nPs As String = Nothing, psID As Integer
+        Dim client = ClientWithUk(nPs, psID)
+        Dim norm = Insert(db.ConnectionString(), "TYPES_VIOLATIONS_INSERT", "@VIOLATION_TYPE", "@N_ACCEPT_AKT", "181-И",
+                          "@D_ACCEPT_AKT", New Date(2017, 8, 16), "@N_PUNKT", "5.7", "@NAME_REGULATORY_ACT", "Инструкция 181-И")
+        Dim listed As New List(Of Integer)
+        Dim main = MainWindow()
+        FrmMDI_RESIDENTS.RefreshResidents(BCCAS.Data.RowSelect.Down, client)
+        MDI.SelectDocument(MDI.MDIForm.Residents)
+        Using answers = New ModalAnswers().
+            Answer(Of Frm4498U)(
+                Sub(f)
+                    Run(f, "BtnAdd_Click")
+                    ' The card's own refresh (psbtnRunFilter.PerformClick) does nothing under Mono while the card is open
+                    ' over this window (Mono disables the owner); the list is refreshed as the user would.
+                    f.BtnRunFilter.PerformClick()
+                    Dim grid = Field(Of DataGridView)(f, "GridVIOL")
+                    listed.AddRange(grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("VIOLATION_ID").Value)))
+                End Sub).
+            Answer(Of FrmQuestion)(Sub(f) f.btnAdd.PerformClick()).
+            Answer(Of Frm4498U_List_TYPES_VIOLATIONS)(
+                Sub(f)
+                    f.GridList.CurrentCell = f.GridList.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("VIOLATION_TYPE").Value) = norm).Cells("VIOLATION_TYPE")
+                    f.BtnSelect.PerformClick()
+                End Sub).
+            Answer(Of Frm4498U_ADD)(
+                Sub(f)
+                    Dim residents = Field(Of DataSet)(f, "DS_Residents").Tables(0).Rows.Cast(Of DataRow).ToList()
+                    f.cmbResident.SelectedIndex = residents.FindIndex(Function(r) CInt(r("RESIDENT_ID")) = client)
+                    f.tbDATE_VIOLATION.Text = "01.03.2024"
+                    f.cmbKOD_VAL.Text = "840"
+                    f.tbSUM_VIOLATION.Text = "1500"
+                    f.btnMove.PerformClick()
+                    f.BtnAdd.PerformClick()
+                End Sub)
+            answers.Yes = True
+            Try
+                Run(main, "mnu4498_Make_ES_EVBK_ESPD_Click")
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.Contains(answers.Texts, Function(t) t.Contains("Нарушение добавлено в базу данных."))
+        End Using
+        Dim saved = Rows(db.ConnectionString(), "VIOLATIONS_SELECT", "@RESIDENT_ID", client).Rows.Cast(Of DataRow).Single()
+        Assert.Equal(norm, CInt(saved("VIOLATION_TYPE")))
+        Assert.Equal(1500D, CDec(saved("SUM_VIOLATION")))
+        Assert.Equal("840", CStr(saved("KOD_VAL")))
+        Assert.Equal(New Date(2024, 3, 1), CDate(saved("DATE_VIOLATION")))
+        Assert.Contains(CInt(saved("VIOLATION_ID")), listed)
+    End Sub
+
 End Class
