@@ -120,7 +120,7 @@ Public Class Jobs13_CbExchangeTests
         ReadBCCASSET()
         Dim arj = "AE_" & Guid.NewGuid().ToString("N").Substring(0, 8) & ".ARJ"
         Dim id = Insert(db.ConnectionString(), "U4512_ESVT_INSERT", "@FILE_ID", "@NUM_F", 1, "@DATE_F", New Date(2026, 12, 10),
-                        "@ARJFILENAME", arj, "@ARJFILEPATH", Path.GetTempPath(), "@PR_KVITOK", "0")
+                        "@DATE_O", New Date(2026, 12, 10), "@ARJFILENAME", arj, "@ARJFILEPATH", Path.GetTempPath(), "@PR_KVITOK", "0")
         Dim folder = NewFolder()
         Dim notice = Path.Combine(folder, "UVPSEI_" & arj & ".xml")
         File.WriteAllText(notice, "<?xml version=""1.0"" encoding=""windows-1251""?><UV><ARH>" & arj & "</ARH><REZ_ARH>принят</REZ_ARH>" &
@@ -170,7 +170,9 @@ Public Class Jobs13_CbExchangeTests
             Answer(Of Frm4498U_List_TYPES_VIOLATIONS)(
                 Sub(f)
                     f.BtnAdd.PerformClick()
-                    listed.AddRange(f.GridList.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("NAME_REGULATORY_ACT").Value)))
+                    ' The list as TYPES_VIOLATIONS_SELECT gives it: act, its date, its point.
+                    listed.AddRange(f.GridList.Rows.Cast(Of DataGridViewRow).Select(
+                        Function(r) String.Join("|", r.Cells("NAME_REGULATORY_ACT").Value, Format(r.Cells("D_ACCEPT_AKT").Value, "dd.MM.yyyy"), r.Cells("N_PUNKT").Value)))
                 End Sub)
             Try
                 Run(main, "mnu4498U_Types_Violations_Click")
@@ -179,10 +181,7 @@ Public Class Jobs13_CbExchangeTests
             End Try
             Assert.Contains(answers.Texts, Function(t) t.Contains("Норма нормативного правового акта добавлена в базу данных."))
         End Using
-        Assert.Contains(act, listed)
-        Dim norm = Rows(db.ConnectionString(), "TYPES_VIOLATIONS_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CStr(r("NAME_REGULATORY_ACT")) = act)
-        Assert.Equal("5.7", CStr(norm("N_PUNKT")))
-        Assert.Equal(New Date(2017, 8, 16), CDate(norm("D_ACCEPT_AKT")))
+        Assert.Contains(act & "|16.08.2017|5.7", listed)
     End Sub
 
     ' 13.28 4498-У → Настройка → Настройка выявления нарушений: the automatic mode's checks go to the settings file and

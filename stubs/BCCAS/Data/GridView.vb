@@ -428,6 +428,11 @@ Namespace BCCAS.Data
                         e.FormattingApplied = True
                     End If
                 End If
+                ' An image cell without a value shows no image (Mono's own formatting throws on DBNull).
+                If TypeOf Columns(e.ColumnIndex) Is DataGridViewImageColumn AndAlso IsDBNull(e.Value) Then
+                    e.Value = Nothing
+                    e.FormattingApplied = True
+                End If
                 ' The row's text colour (the legend's); the caller reads other cells of the row, whose formatting comes back here.
                 If GetRowColor IsNot Nothing AndAlso Not _coloring Then
                     _coloring = True
