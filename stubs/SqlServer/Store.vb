@@ -83,6 +83,7 @@ Public Class SqlStore
             If CallFunction(name, args, res) Then Return res
             If name = "DOCUMENTS_CLOSE_OPEN" Then Return CloseOpenDocuments(args)
             If name.EndsWith("_DEF_NUM_F") Then Return NextFileNumber(name.Substring(0, name.Length - "_DEF_NUM_F".Length), args)
+            If name = "PS_SELECT_DOUBLE" Then Return DoubleContracts()
             Dim info As ProcInfo = Nothing
             procs.TryGetValue(name, info)
             If info Is Nothing Then info = New ProcInfo With {.Table = ""}
@@ -276,6 +277,22 @@ Public Class SqlStore
         Dim rs As New ResultSet()
         rs.Columns.Add("RC")
         rs.Rows.Add(New Object() {0})
+        res.Sets.Add(rs)
+        Return res
+    End Function
+
+    ''' <summary>PS_SELECT_DOUBLE: the registered contracts (no D_CLOSE) whose number another registered contract has too.</summary>
+    Private Function DoubleContracts() As CallResult
+        Dim t As Table = Nothing
+        If Not tables.TryGetValue("PS", t) Then t = New Table()
+        Dim registered = t.Rows.Where(Function(r) TypeOf Cell(r, "D_CLOSE") Is DBNull).ToList()
+        Dim rs As New ResultSet()
+        rs.Columns.AddRange(t.Columns)
+        For Each r In registered.Where(Function(x) registered.Where(Function(y) Normal(Cell(y, "N_PS")) = Normal(Cell(x, "N_PS"))).Count() > 1)
+            rs.Rows.Add(t.Columns.Select(Function(c) Cell(r, c)).ToArray())
+        Next
+        If rs.Columns.Count = 0 Then rs.Columns.Add("N_PS")
+        Dim res As New CallResult()
         res.Sets.Add(rs)
         Return res
     End Function

@@ -65,6 +65,7 @@ Public Class Jobs13_CbExchangeTests
                 End Sub)
                 Run(main, "mnuESVT_Make_Click")
                 Assert.Contains(answers.Texts, Function(t) t.Contains("Сформированы электронные сообщения ( ЭСВТ )"))
+                Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("УК с одинаковыми номерами"))
             End Using
             Assert.Equal({nPs}, listed)
             Dim xml = File.ReadAllText(Path.Combine(folder, VK.MakeXMlFileName_138(nPs)), Text.Encoding.GetEncoding(1251))
