@@ -55,7 +55,7 @@ Public Class SqlStore
             End If
             procs(f(0)) = p
             Dim ent = If(p.Table <> "", p.Table, Split(f(0)).Item1)
-            If p.Key <> "" AndAlso ent <> "" Then keys(ent) = p.Key
+            If p.Key <> "" AndAlso ent <> "" AndAlso Not keys.ContainsKey(ent) Then keys(ent) = p.Key
         Next
         If File.Exists(DataFile) Then
             tables = Load(File.ReadAllLines(DataFile, Encoding.UTF8))
@@ -89,6 +89,7 @@ Public Class SqlStore
             If CallFunction(name, args, res) Then Return res
             If name = "DOCUMENTS_CLOSE_OPEN" Then Return CloseOpenDocuments(args)
             If name.EndsWith("_SAVE_VALUE") Then Return SaveValue(name.Substring(0, name.Length - "_SAVE_VALUE".Length), args)
+            If name = "PS_SELECT_DOUBLE" Then Return DoubleContracts()
             Dim info As ProcInfo = Nothing
             procs.TryGetValue(name, info)
             If name.EndsWith("_DEF_NUM_F", StringComparison.OrdinalIgnoreCase) AndAlso info IsNot Nothing AndAlso info.Sets.Count > 0 AndAlso
@@ -108,6 +109,8 @@ Public Class SqlStore
             Next
             Dim key As String = Nothing
             If tableName <> "" Then keys.TryGetValue(tableName, key)
+            ' A change whose line names its own key (a receipt finds its archive by file name) looks the row up by it.
+            If info.Key <> "" AndAlso verb <> "INSERT" Then key = info.Key
             Dim t As Table = Nothing
             If tableName <> "" AndAlso Not tables.TryGetValue(tableName, t) Then t = New Table()
             Dim current As Dictionary(Of String, Object) = Nothing
@@ -413,6 +416,22 @@ Public Class SqlStore
         rs.Rows.Add(New Object() {0})
         res.Sets.Add(rs)
         res.Outputs("UCOUNT") = count
+        Return res
+    End Function
+
+    ''' <summary>PS_SELECT_DOUBLE: the registered contracts (no D_CLOSE) whose number another registered contract has too.</summary>
+    Private Function DoubleContracts() As CallResult
+        Dim t As Table = Nothing
+        If Not tables.TryGetValue("PS", t) Then t = New Table()
+        Dim registered = t.Rows.Where(Function(r) TypeOf Cell(r, "D_CLOSE") Is DBNull).ToList()
+        Dim rs As New ResultSet()
+        rs.Columns.AddRange(t.Columns)
+        For Each r In registered.Where(Function(x) registered.Where(Function(y) Normal(Cell(y, "N_PS")) = Normal(Cell(x, "N_PS"))).Count() > 1)
+            rs.Rows.Add(t.Columns.Select(Function(c) Cell(r, c)).ToArray())
+        Next
+        If rs.Columns.Count = 0 Then rs.Columns.Add("N_PS")
+        Dim res As New CallResult()
+        res.Sets.Add(rs)
         Return res
     End Function
 

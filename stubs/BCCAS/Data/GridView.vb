@@ -435,13 +435,18 @@ Namespace BCCAS.Data
                     Dim isSet As Boolean = e.Value IsNot Nothing AndAlso Not IsDBNull(e.Value) AndAlso e.Value.ToString().Trim() <> "" AndAlso Not e.Value.Equals(False)
                     e.Value = If(isSet, imageColumn.Image, Nothing)
                     e.FormattingApplied = True
+                ElseIf TypeOf Columns(e.ColumnIndex) Is DataGridViewImageColumn AndAlso IsDBNull(e.Value) Then
+                    ' Another image cell without a value shows no image (Mono's own formatting throws on DBNull).
+                    e.Value = Nothing
+                    e.FormattingApplied = True
                 End If
-                ' The colour rule may read a cell's FormattedValue, which formats again: that inner pass takes no colour.
+                ' The row's text colour (the legend's). The colour rule may read a cell's FormattedValue, which formats again:
+                ' that inner pass takes no colour.
                 If GetRowColor IsNot Nothing AndAlso Not coloring Then
                     coloring = True
                     Try
                         Dim color As Color = GetRowColor(e.RowIndex)
-                        If Not color.IsEmpty Then e.CellStyle.BackColor = color
+                        If Not color.IsEmpty Then e.CellStyle.ForeColor = color
                     Finally
                         coloring = False
                     End Try
