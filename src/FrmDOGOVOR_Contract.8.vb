@@ -309,7 +309,7 @@ Partial Public Class FrmDOGOVOR_Contract
             ' Counter shows "current / total", e.g. "3 / 10", or "0 / 0" for an empty list.
             LbCountOPLATA.Text = IIf(intGridOPLATARowCount = 0, "0 / 0", CStr(FGridOPLATA.CurrentRowIndex + 1).ToString & " / " & intGridOPLATARowCount.ToString)
 
-            If FGridOPLATA.CurrentRowIndex >= 0 Then
+            If FGridOPLATA.CurrentRowIndex >= 0 AndAlso intGridOPLATARowCount > 0 Then
                 FGridOPLATA.Select(FGridOPLATA.CurrentRowIndex)
                 PositionInGrid("FrmDOGOVOR_Contract(OPLATA)", 0, FGridOPLATA, intGridOPLATARowCount, tsGridOPLATA, tsGridOPLATAColumnsCount, "OPL_ID", pID)
             End If

@@ -124,7 +124,7 @@ Partial Public Class FrmDOGOVOR_Credit
                 CStr(FGridOPLATA.CurrentRowIndex + 1).ToString & " / " & intGridOPLATARowCount.ToString)
 
             'ПОЗИЦИОНИРОВАНИЕ В ГРИДЕ **************************************************
-            If FGridOPLATA.CurrentRowIndex >= 0 Then
+            If FGridOPLATA.CurrentRowIndex >= 0 AndAlso intGridOPLATARowCount > 0 Then
                 FGridOPLATA.Select(FGridOPLATA.CurrentRowIndex)
                 ' pID is the OPL_ID passed on to PositionInGrid; it is 0 unless a caller supplies
                 ' one.

@@ -1,0 +1,147 @@
+' Groups 5, 6, 8 and 9: the editors of contracts, registered contracts (УК/ПС), currency operations and
+' confirming documents, opened from their list windows as the program opens them; what they save is read back.
+
+<Collection("Database")>
+Public Class Jobs05_09EditorsTests
+    Private ReadOnly db As DatabaseFixture
+
+    Public Sub New(db As DatabaseFixture)
+        Me.db = db
+    End Sub
+
+    ''' <summary>
+    ''' A foreign counterparty of the client, as the reference book saves it, and the reference lists a contract card
+    ''' reads (kinds of contracts and credit agreements, services, repayment-term codes).
+    ''' </summary>
+    Private Shared Function Partner(jobs As DocumentJobs) As Integer
+        jobs.Insert("VID_KONTR_INSERT", "@KOD", "@TYPE", 4, "@NAMEVID", "Контракт")
+        jobs.Insert("VID_KONTR_INSERT", "@KOD", "@TYPE", 2, "@NAMEVID", "Кредитный договор")
+        jobs.Insert("VID_USLUG_INSERT", "@RC", "@KOD", "1", "@NAME_USLUG", "Услуги")
+        jobs.Insert("POGASHEN_INSERT", "@RC", "@KOD", "1", "@NAMEPOG", "до 30 дней")
+        Return jobs.Insert("IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", jobs.ResidentID, "@NAMEP", "Lieferant GmbH", "@KODS", "276", "@TYPE", "1", "@NAME_TYPE", "Юридическое лицо")
+    End Function
+
+    ''' <summary>A contract (type 1) with its counterparty, as FrmDOGOVOR_Contract saves it.</summary>
+    Private Shared Function Contract(jobs As DocumentJobs, partnerID As Integer) As Integer
+        Return jobs.Insert("DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", jobs.ResidentID, "@DOG_NPP", 1, "@LAST_DOG_NPP", 1, "@IS_CONTRACT", 1,
+                           "@VID_KONTR", "1", "@PARTNER_ID", partnerID, "@N_KONTR", "К-1", "@D_KONTR", New Date(2024, 1, 10), "@KVALK", "840",
+                           "@SUMK", 1000D, "@D_END", New Date(2025, 12, 31))
+    End Function
+
+    Private Shared Function Contracts(jobs As DocumentJobs) As DataRow()
+        Return jobs.Rows("DOGOVOR_SELECT", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub AddContract_SavesTheContractEnteredInItsCard() ' 5.2
+        Using jobs As New DocumentJobs(db)
+            Dim partnerID = Partner(jobs)
+            Dim frm = jobs.Open(Of FrmMDI_DOGOVOR)(MDI.MDIForm.Dogovor)
+            Using answers = New ModalAnswers().Answer(Of FrmDOGOVOR_Contract)(
+                Sub(d)
+                    d.cmbListInPartner.SelectedIndex = 0
+                    d.tbN_KONTR.Text = "К-52"
+                    d.tbD_KONTR.Text = "10.01.2024"
+                    d.cmbKVALK.SelectedIndex = d.cmbKVALK.FindStringExact("840")
+                    d.tbSUMK.Text = "1500"
+                    d.tbD_END.Text = "31.12.2025"
+                    d.btnSave.PerformClick()
+                End Sub)
+                frm.Add(True)
+                Assert.True(answers.Texts.Count = 1, String.Join(" | ", answers.Texts))
+                Assert.Contains("Контракт добавлен.", answers.Texts(0))
+            End Using
+            Dim row = Contracts(jobs).Single()
+            Assert.Equal("К-52", CStr(row("N_KONTR")))
+            Assert.Equal(New Date(2024, 1, 10), CDate(row("D_KONTR")))
+            Assert.Equal(1500D, CDec(row("SUMK")))
+            Assert.Equal("840", CStr(row("KVALK")))
+            Assert.Equal(partnerID, CInt(row("PARTNER_ID")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AddCreditAgreement_SavesTheAgreementEnteredInItsCard() ' 5.3
+        Using jobs As New DocumentJobs(db)
+            Dim partnerID = Partner(jobs)
+            Dim frm = jobs.Open(Of FrmMDI_DOGOVOR)(MDI.MDIForm.Dogovor)
+            Dim kind As String = Nothing
+            Using answers = New ModalAnswers().Answer(Of FrmDOGOVOR_Credit)(
+                Sub(d)
+                    kind = d.cmbKodContract.Text.Substring(0, 1)
+                    d.cmbListInPartner.SelectedIndex = 0
+                    d.tbN_KONTR.Text = "КД-53"
+                    d.tbD_KONTR.Text = "11.01.2024"
+                    d.cmbKVALK.SelectedIndex = d.cmbKVALK.FindStringExact("978")
+                    d.tbSUMK.Text = "2500"
+                    d.tbD_END.Text = "31.12.2026"
+                    d.cmbF2_R3_G10.SelectedIndex = 0
+                    d.btnSave.PerformClick()
+                End Sub)
+                frm.Add(False)
+                Assert.True(answers.Texts.Count = 1, String.Join(" | ", answers.Texts))
+                Assert.Contains("добавлен", answers.Texts(0))
+            End Using
+            Dim row = Contracts(jobs).Single()
+            Assert.Equal("КД-53", CStr(row("N_KONTR")))
+            Assert.Equal(kind, CStr(row("VID_KONTR")))
+            Assert.Equal(2500D, CDec(row("SUMK")))
+            Assert.Equal("978", CStr(row("KVALK")))
+            Assert.Equal(partnerID, CInt(row("PARTNER_ID")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AddAddendum_SavesANewVersionOfTheCurrentContract() ' 5.4
+        Using jobs As New DocumentJobs(db)
+            Dim a = Contract(jobs, Partner(jobs))
+            Dim frm = jobs.Open(Of FrmMDI_DOGOVOR)(MDI.MDIForm.Dogovor)
+            Dim shown As String = Nothing
+            Using answers = New ModalAnswers().Answer(Of FrmDOGOVOR_Contract)(
+                Sub(d)
+                    shown = d.tbN_KONTR.Text
+                    Assert.True(d.tbN_KONTR.ReadOnly)
+                    d.tbN_DOPSOGL.Text = "1"
+                    d.tbD_DOPSOGL.Text = "01.03.2024"
+                    d.tbSUMK.Text = "1200"
+                    d.btnSave.PerformClick()
+                End Sub)
+                frm.AddNPP()
+                Assert.True(answers.Texts.Count = 1, String.Join(" | ", answers.Texts))
+                Assert.Contains("Дополнительное соглашение к контракту добавлено.", answers.Texts(0))
+            End Using
+            Assert.Equal("К-1", shown)
+            Dim addendum = Contracts(jobs).Single(Function(r) Not IsDBNull(r("N_DOPSOGL")))
+            Assert.Equal(a, CInt(addendum("DOG_ID_ORIGINAL")))
+            Assert.Equal("К-1", CStr(addendum("N_KONTR")))
+            Assert.Equal(New Date(2024, 3, 1), CDate(addendum("D_DOPSOGL")))
+            Assert.Equal(1200D, CDec(addendum("SUMK")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EditContract_SavesTheChangedCard() ' 5.5
+        Using jobs As New DocumentJobs(db)
+            Dim a = Contract(jobs, Partner(jobs))
+            Dim frm = jobs.Open(Of FrmMDI_DOGOVOR)(MDI.MDIForm.Dogovor)
+            Dim shown As String = Nothing
+            Using answers = New ModalAnswers().Answer(Of FrmDOGOVOR_Contract)(
+                Sub(d)
+                    shown = d.tbSUMK.Text & " " & d.cmbKVALK.Text & " " & d.tbD_END.Text
+                    d.tbSUMK.Text = "3000"
+                    d.tbPRIM_PREDMET.Text = "Поставка станков"
+                    d.btnSave.PerformClick()
+                End Sub)
+                frm.Edit()
+                Assert.True(answers.Texts.Count = 1, String.Join(" | ", answers.Texts))
+                Assert.Contains("Контракт изменён.", answers.Texts(0))
+            End Using
+            Assert.Equal("1000 840 31.12.2025", shown)
+            Dim row = Contracts(jobs).Single()
+            Assert.Equal(a, CInt(row("DOG_ID")))
+            Assert.Equal(3000D, CDec(row("SUMK")))
+            Assert.Equal("Поставка станков", CStr(row("PRIM_PREDMET")))
+        End Using
+    End Sub
+
+End Class
