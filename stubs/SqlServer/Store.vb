@@ -82,6 +82,11 @@ Public Class SqlStore
             Dim res As New CallResult()
             If CallFunction(name, args, res) Then Return res
             If name = "DOCUMENTS_CLOSE_OPEN" Then Return CloseOpenDocuments(args)
+            If name = "VIDOP_UPDATE_PR" Then Return SetOperationCodeFlag(args)
+            Dim def = name.IndexOf("_DEF_", StringComparison.Ordinal)
+            If def > 0 AndAlso procs.ContainsKey(name) AndAlso procs(name).Sets.Count = 1 AndAlso procs(name).Sets(0).Count = 1 Then
+                Return NextNumber(name.Substring(0, def), procs(name).Sets(0)(0), args)
+            End If
             Dim info As ProcInfo = Nothing
             procs.TryGetValue(name, info)
             If info Is Nothing Then info = New ProcInfo With {.Table = ""}
@@ -271,6 +276,51 @@ Public Class SqlStore
         Dim rs As New ResultSet()
         rs.Columns.Add("RC")
         rs.Rows.Add(New Object() {0})
+        res.Sets.Add(rs)
+        Return res
+    End Function
+
+    ''' <summary>VIDOP_UPDATE_PR: the code @KOD of the operation codes gets @PR in its flag column named by @PR_NAME
+    ''' (the list of codes a form offers, FrmTunerVIDOP).</summary>
+    Private Function SetOperationCodeFlag(args As List(Of SqlArg)) As CallResult
+        Dim passed = args.ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim t As Table = Nothing
+        If tables.TryGetValue("VIDOP", t) Then
+            Dim column = TdsType.ToText(passed("PR_NAME")).Trim()
+            For Each r In t.Rows.Where(Function(x) Normal(Cell(x, "KOD")) = Normal(passed("KOD")))
+                r(column) = passed("PR")
+            Next
+            AddColumn(t, column)
+            Save()
+        End If
+        Dim res As New CallResult()
+        Dim rs As New ResultSet()
+        rs.Columns.Add("RC")
+        rs.Rows.Add(New Object() {0})
+        res.Sets.Add(rs)
+        Return res
+    End Function
+
+    ''' <summary>A *_DEF_* procedure of one answer column (SPR_VAL_OPR_DEF_SPR_ID, OPLATA_DEF_NPP, ...): the next free
+    ''' number of that column among the rows of its table that match the passed parameters.</summary>
+    Private Function NextNumber(tableName As String, column As String, args As List(Of SqlArg)) As CallResult
+        Dim passed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+        For Each a In args
+            If Not a.Name.StartsWith("#") Then passed(a.Name) = a.Value
+        Next
+        Dim max = 0L
+        Dim t As Table = Nothing
+        If tables.TryGetValue(tableName, t) Then
+            For Each r In t.Rows.Where(Function(x) Matches(x, passed, t))
+                Dim v = Cell(r, column)
+                Dim n As Long
+                If Not TypeOf v Is DBNull AndAlso Long.TryParse(TdsType.ToText(v), n) Then max = Math.Max(max, n)
+            Next
+        End If
+        Dim res As New CallResult()
+        Dim rs As New ResultSet()
+        rs.Columns.Add(column)
+        rs.Rows.Add(New Object() {CInt(max + 1)})
         res.Sets.Add(rs)
         Return res
     End Function

@@ -144,4 +144,86 @@ Public Class Jobs05_09EditorsTests
         End Using
     End Sub
 
+    ''' <summary>Operation codes (offered for payments under contracts: 10100 yes, 10200 no) and payment signs.</summary>
+    Private Shared Sub OperationCodes(jobs As DocumentJobs)
+        jobs.Insert("VIDOP_INSERT", "@RC", "@TYPE", 0, "@KOD", "10100", "@NAMEOP", "Аванс", "@KODOP_FOR_KONTRAKT", "1")
+        jobs.Insert("VIDOP_INSERT", "@RC", "@TYPE", 0, "@KOD", "10200", "@NAMEOP", "Оплата", "@KODOP_FOR_KONTRAKT", "0")
+        jobs.Insert("VID_OPLATA_DIRECTION_INSERT", "@RC", "@KOD", "1", "@NAME_DIRECTION", "зачисление")
+        jobs.Insert("VID_OPLATA_DIRECTION_INSERT", "@RC", "@KOD", "2", "@NAME_DIRECTION", "списание")
+    End Sub
+
+    <Fact>
+    Public Sub AddCurrencyOperationCertificate_SavesItsFirstOperation() ' 8.3
+        Using jobs As New DocumentJobs(db)
+            OperationCodes(jobs)
+            Dim frm = jobs.Open(Of FrmMDI_VO)(MDI.MDIForm.VO)
+            Dim number As String = Nothing
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmSPR_VAL_OPRD_181I)(
+                    Sub(d)
+                        number = d.tbNumberSpravki.Text
+                        d.tbD_PRED.Text = "02.04.2024"
+                        d.cmbDIRECTION.SelectedIndex = d.cmbDIRECTION.FindString("1")
+                        d.tbN_UVED.Text = "15"
+                        d.tbD_UVED.Text = "01.04.2024"
+                        d.tbD_SPR.Text = "01.04.2024"
+                        d.cmbKODOP.SelectedIndex = d.cmbKODOP.FindStringExact("10100")
+                        d.cmbVALP.Text = "840"
+                        d.tbSUMP.Text = "250"
+                        d.cmbVALK.Text = "840"
+                        d.tbSUMK.Text = "250"
+                        d.tbN_DOG.Text = "К-7"
+                        d.tbD_DOG.Text = "10.01.2024"
+                        d.cmbPR_PRED_DOC.SelectedIndex = 4
+                        d.cmdAdd.PerformClick()
+                    End Sub)
+                frm.Add("2")
+                Assert.True(answers.Texts.Count = 1, String.Join(" | ", answers.Texts))
+                Assert.True(answers.Texts.Count = 1, String.Join(" | ", answers.Texts))
+                Assert.Contains("Справка добавлена.", answers.Texts(0))
+            End Using
+            Dim row = jobs.Rows("SPR_VAL_OPR_SELECT_VO", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single()
+            Assert.Equal(number, CStr(row("SPR_ID")))
+            Assert.Equal("2", CStr(row("PRIZ_138")))
+            Assert.Equal("10100", CStr(row("KODOP")))
+            Assert.Equal(250D, CDec(row("SUMP")))
+            Assert.Equal(New Date(2024, 4, 1), CDate(row("D_SPR")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub OperationCodeTuner_FromTheOperationCard_SavesTheCodesOfferedUnderContracts() ' FrmTunerVIDOP (FrmSPR_VAL_OPRD.5.vb:417)
+        Using jobs As New DocumentJobs(db)
+            OperationCodes(jobs)
+            jobs.Insert("PS_INSERT", "@PS_ID", "@RESIDENT_ID", jobs.ResidentID, "@N_PS", "24020001/1481/0000/1/1", "@KVALK", "840")
+            Dim frm = jobs.Open(Of FrmMDI_VO)(MDI.MDIForm.VO)
+            Dim title As String = Nothing, offered As New List(Of String)
+            Using answers As New ModalAnswers()
+                answers.Answer(Of FrmSPR_VAL_OPRD)(
+                    Sub(d)
+                        d.cmbPS.SelectedIndex = d.cmbPS.FindStringExact("24020001/1481/0000/1/1")
+                        d.btnTuningKODOP.PerformClick()
+                    End Sub)
+                answers.Answer(Of FrmTunerVIDOP)(
+                    Sub(t)
+                        title = t.lblTitle.Text
+                        offered.AddRange(t.ChkListKODOP.CheckedItems.Cast(Of String))
+                        For i = 0 To t.ChkListKODOP.Items.Count - 1
+                            If CStr(t.ChkListKODOP.Items(i)).StartsWith("10100") Then t.ChkListKODOP.SetItemChecked(i, False)
+                            If CStr(t.ChkListKODOP.Items(i)).StartsWith("10200") Then t.ChkListKODOP.SetItemChecked(i, True)
+                        Next
+                        t.btnSave.PerformClick()
+                    End Sub)
+                frm.Add("0")
+                Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("Ошибка"))
+            End Using
+            Assert.Equal("Коды видов валютных операций, используемые в платежах по УК (контракты)", title)
+            Assert.Contains("10100 - Аванс", offered)
+            Assert.DoesNotContain("10200 - Оплата", offered)
+            Dim codes = jobs.Rows("VIDOP_SELECT", "@TYPE", 0).Rows.Cast(Of DataRow)
+            Assert.All(codes.Where(Function(r) CStr(r("KOD")) = "10100"), Sub(r) Assert.Equal(0, CInt(r("KODOP_FOR_KONTRAKT"))))
+            Assert.All(codes.Where(Function(r) CStr(r("KOD")) = "10200"), Sub(r) Assert.Equal(1, CInt(r("KODOP_FOR_KONTRAKT"))))
+        End Using
+    End Sub
+
 End Class
