@@ -191,6 +191,82 @@ Public Class Jobs05_09EditorsTests
         End Using
     End Sub
 
+    ''' <summary>An operation of certificate 7 (form 181-И), as FrmSPR_VAL_OPRD_181I saves it.</summary>
+    Private Shared Function Operation(jobs As DocumentJobs) As Integer
+        Return jobs.Insert("SPR_VAL_OPR_INSERT", "@VO_ID", "@RESIDENT_ID", jobs.ResidentID, "@SPR_ID", 7, "@PRIZ_138", "2", "@NPP", 1,
+                           "@D_PRED", New Date(2024, 4, 2), "@N_UVED", "15", "@D_UVED", New Date(2024, 4, 1), "@D_SPR", New Date(2024, 4, 1),
+                           "@DIRECTION", "1", "@KODOP", "10100", "@VALP", "840", "@SUMP", 10D, "@VALK", "840", "@SUMK", 10D,
+                           "@N_DOG", "К-7", "@D_DOG", New Date(2024, 1, 10), "@PR_PRED_DOC", 4)
+    End Function
+
+    ''' <summary>The operation's fields as the user types them in the card (181-И).</summary>
+    Private Shared Sub EnterOperation(d As FrmSPR_VAL_OPRD_181I, nUved As String, sum As String)
+        d.cmbDIRECTION.SelectedIndex = d.cmbDIRECTION.FindString("1")
+        d.tbN_UVED.Text = nUved
+        d.tbD_UVED.Text = "01.04.2024"
+        d.tbD_SPR.Text = "01.04.2024"
+        d.cmbKODOP.SelectedIndex = d.cmbKODOP.FindStringExact("10100")
+        d.cmbVALP.Text = "840"
+        d.tbSUMP.Text = sum
+        d.cmbVALK.Text = "840"
+        d.tbSUMK.Text = sum
+        d.tbN_DOG.Text = "К-7"
+        d.tbD_DOG.Text = "10.01.2024"
+        d.cmbPR_PRED_DOC.SelectedIndex = 4
+    End Sub
+
+    <Fact>
+    Public Sub AddOperationToTheCurrentCertificate_NumbersItNext() ' 8.4
+        Using jobs As New DocumentJobs(db)
+            OperationCodes(jobs)
+            Dim first = Operation(jobs)
+            Dim frm = jobs.Open(Of FrmMDI_SVO)(MDI.MDIForm.SVO)
+            Dim npp As String = Nothing
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmSPR_VAL_OPRD_181I)(
+                    Sub(d)
+                        npp = d.tbNPP.Text
+                        EnterOperation(d, "16", "30")
+                        d.cmdAdd.PerformClick()
+                    End Sub)
+                frm.AddVO()
+                Assert.True(answers.Texts.Count = 1, String.Join(" | ", answers.Texts))
+                Assert.Contains("Валютная операция добавлена.", answers.Texts(0))
+            End Using
+            Assert.Equal("2", npp)
+            Dim added = jobs.Rows("SPR_VAL_OPR_SELECT_VO", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single(Function(r) CInt(r("VO_ID")) <> first)
+            Assert.Equal(7, CInt(added("SPR_ID")))
+            Assert.Equal(2, CInt(added("NPP")))
+            Assert.Equal("16", CStr(added("N_UVED")))
+            Assert.Equal(30D, CDec(added("SUMP")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EditOperation_SavesTheChangedCard() ' 8.5
+        Using jobs As New DocumentJobs(db)
+            OperationCodes(jobs)
+            Dim a = Operation(jobs)
+            Dim frm = jobs.Open(Of FrmMDI_VO)(MDI.MDIForm.VO)
+            Dim shown As String = Nothing
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmSPR_VAL_OPRD_181I)(
+                    Sub(d)
+                        shown = d.tbN_UVED.Text & " " & d.cmbKODOP.Text & " " & d.tbSUMP.Text
+                        d.tbSUMP.Text = "12"
+                        d.tbSUMK.Text = "12"
+                        d.cmdAdd.PerformClick()
+                    End Sub)
+                frm.Edit()
+                Assert.True(answers.Texts.Count = 1, String.Join(" | ", answers.Texts))
+            End Using
+            Assert.Equal("15 10100 10", shown)
+            Dim row = jobs.Rows("SPR_VAL_OPR_SELECT_BY_ID", "@VO_ID", a).Rows(0)
+            Assert.Equal(12D, CDec(row("SUMP")))
+            Assert.Equal(12D, CDec(row("SUMK")))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub OperationCodeTuner_FromTheOperationCard_SavesTheCodesOfferedUnderContracts() ' FrmTunerVIDOP (FrmSPR_VAL_OPRD.5.vb:417)
         Using jobs As New DocumentJobs(db)
