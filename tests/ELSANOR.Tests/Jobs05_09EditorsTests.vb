@@ -144,6 +144,44 @@ Public Class Jobs05_09EditorsTests
         End Using
     End Sub
 
+    ' The list of violated norms, as the UK card opens it when the check flags norms (FrmUK_Contract.10.vb:279): the
+    ' flagged points come up enabled and ticked (chk*_EnabledChanged), the others stay off; «Включить» writes the
+    ' ticks back to the card's flags and answers OK, and refuses when nothing is ticked.
+    <Fact>
+    Public Sub ViolationsList_FromTheUKCard_ReturnsTheNormsTheUserKeeps()
+        FrmUK_Contract.FLAG_181_10_2_5 = True
+        FrmUK_Contract.FLAG_181_5_10 = True
+        Dim shown As String = Nothing, refused As Boolean
+        Try
+            Using answers As New ModalAnswers()
+                answers.Answer(Of FrmListViolations_PS)(
+                    Sub(f)
+                        shown = String.Join(" ", f.chk181_10_2_5.Enabled, f.chk181_10_2_5.Checked, f.chk181_5_10.Checked, f.chk181_5_7_1.Enabled, f.chk181_5_7_1.Checked)
+                        f.chk181_10_2_5.Checked = False
+                        f.chk181_5_10.Checked = False
+                        f.btnInclude.PerformClick()
+                        refused = f.Visible
+                        f.chk181_10_2_5.Checked = False
+                        f.chk181_5_10.Checked = True
+                        f.btnInclude.PerformClick()
+                    End Sub)
+                Using frm = New FrmListViolations_PS
+                    frm.NameFormFrom = "FrmUK_Contract"
+                    Assert.Equal(DialogResult.OK, frm.ShowDialog())
+                End Using
+                Assert.Equal(1, answers.Texts.Count)
+                Assert.Contains("Не указаны нормы нормативных правовых актов.", answers.Texts(0))
+            End Using
+            Assert.Equal("True True True False False", shown)
+            Assert.True(refused)
+            Assert.False(FrmUK_Contract.FLAG_181_10_2_5)
+            Assert.True(FrmUK_Contract.FLAG_181_5_10)
+        Finally
+            FrmUK_Contract.FLAG_181_10_2_5 = False
+            FrmUK_Contract.FLAG_181_5_10 = False
+        End Try
+    End Sub
+
     ''' <summary>Operation codes (offered for payments under contracts: 10100 yes, 10200 no) and payment signs.</summary>
     Private Shared Sub OperationCodes(jobs As DocumentJobs)
         jobs.Insert("VIDOP_INSERT", "@RC", "@TYPE", 0, "@KOD", "10100", "@NAMEOP", "Аванс", "@KODOP_FOR_KONTRAKT", "1")
