@@ -32,13 +32,13 @@ Partial Public Class FrmSPR_CONFIRMD_181I
     Dim NPP_Saved As Integer
 
     ''' <summary>
-    ''' Starts as Nothing like the other DataSet fields.
+    ''' The violations the check of the document found (CheckSPR_CONFIRMViolations refills it).
     ''' </summary>
-    Private DS_VIOLATIONS As DataSet
+    Private DS_VIOLATIONS As New DataSet
 
     ''' <summary>
-    ''' Starts as Nothing until it is loaded.
+    ''' The codes of documents cmbKODD lists (FillCmbKODD refills it).
     ''' </summary>
-    Private DS_CONFIRM_DOC As DataSet
+    Private DS_CONFIRM_DOC As New DataSet
 
 End Class

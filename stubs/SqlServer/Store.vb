@@ -84,6 +84,7 @@ Public Class SqlStore
             If name = "DOCUMENTS_CLOSE_OPEN" Then Return CloseOpenDocuments(args)
             If name = "VIDOP_UPDATE_PR" Then Return SetOperationCodeFlag(args)
             Dim def = name.IndexOf("_DEF_", StringComparison.Ordinal)
+            If def < 0 Then def = name.IndexOf("_SELECT_NEXT_", StringComparison.Ordinal)
             If def > 0 AndAlso procs.ContainsKey(name) AndAlso procs(name).Sets.Count = 1 AndAlso procs(name).Sets(0).Count = 1 Then
                 Return NextNumber(name.Substring(0, def), procs(name).Sets(0)(0), args)
             End If
@@ -92,6 +93,8 @@ Public Class SqlStore
             If info Is Nothing Then info = New ProcInfo With {.Table = ""}
             Dim sv = Split(name)
             Dim tableName = If(info.Table <> "", info.Table, sv.Item1)
+            ' Registered contracts (UK_*) are the rows of the deal passports' table PS under the forms of 181-И.
+            If tableName.Equals("UK", StringComparison.OrdinalIgnoreCase) Then tableName = "PS"
             Dim verb = sv.Item2
             ' A name without a verb whose line names a table (the schema queries) reads that table.
             If verb = "" AndAlso info.Table <> "" Then verb = "SELECT"
@@ -301,8 +304,9 @@ Public Class SqlStore
         Return res
     End Function
 
-    ''' <summary>A *_DEF_* procedure of one answer column (SPR_VAL_OPR_DEF_SPR_ID, OPLATA_DEF_NPP, ...): the next free
-    ''' number of that column among the rows of its table that match the passed parameters.</summary>
+    ''' <summary>A *_DEF_* or *_SELECT_NEXT_* procedure of one answer column (SPR_VAL_OPR_DEF_SPR_ID, OPLATA_DEF_NPP,
+    ''' SPR_CONFIRM_SELECT_NEXT_SPR_ID, ...): the next free number of that column among the rows of its table that match
+    ''' the passed parameters, as its answer and its OUTPUT parameter.</summary>
     Private Function NextNumber(tableName As String, column As String, args As List(Of SqlArg)) As CallResult
         Dim passed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
         For Each a In args
@@ -322,6 +326,9 @@ Public Class SqlStore
         rs.Columns.Add(column)
         rs.Rows.Add(New Object() {CInt(max + 1)})
         res.Sets.Add(rs)
+        For Each a In args.Where(Function(x) x.IsOutput)
+            res.Outputs(a.Name) = CInt(max + 1)
+        Next
         Return res
     End Function
 

@@ -21,10 +21,11 @@ Public Class Jobs05_09EditorsTests
         Return jobs.Insert("IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", jobs.ResidentID, "@NAMEP", "Lieferant GmbH", "@KODS", "276", "@TYPE", "1", "@NAME_TYPE", "Юридическое лицо")
     End Function
 
-    ''' <summary>A contract (type 1) with its counterparty, as FrmDOGOVOR_Contract saves it.</summary>
+    ''' <summary>A contract (of a kind of its own) with its counterparty, as FrmDOGOVOR_Contract saves it.</summary>
     Private Shared Function Contract(jobs As DocumentJobs, partnerID As Integer) As Integer
+        Dim kind = jobs.Insert("VID_KONTR_INSERT", "@KOD", "@TYPE", 4, "@NAMEVID", "Контракт")
         Return jobs.Insert("DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", jobs.ResidentID, "@DOG_NPP", 1, "@LAST_DOG_NPP", 1, "@IS_CONTRACT", 1,
-                           "@VID_KONTR", "1", "@PARTNER_ID", partnerID, "@N_KONTR", "К-1", "@D_KONTR", New Date(2024, 1, 10), "@KVALK", "840",
+                           "@VID_KONTR", CStr(kind), "@PARTNER_ID", partnerID, "@N_KONTR", "К-1", "@D_KONTR", New Date(2024, 1, 10), "@KVALK", "840",
                            "@SUMK", 1000D, "@D_END", New Date(2025, 12, 31))
     End Function
 
@@ -134,13 +135,66 @@ Public Class Jobs05_09EditorsTests
                 End Sub)
                 frm.Edit()
                 Assert.True(answers.Texts.Count = 1, String.Join(" | ", answers.Texts))
-                Assert.Contains("Контракт изменён.", answers.Texts(0))
+                Assert.True(answers.Texts(0).Contains("Контракт изменён."), answers.Texts(0))
             End Using
             Assert.Equal("1000 840 31.12.2025", shown)
             Dim row = Contracts(jobs).Single()
             Assert.Equal(a, CInt(row("DOG_ID")))
             Assert.Equal(3000D, CDec(row("SUMK")))
             Assert.Equal("Поставка станков", CStr(row("PRIM_PREDMET")))
+        End Using
+    End Sub
+
+    ''' <summary>A UK (181-И) of the client's contract, as FrmUK_Contract saves it.</summary>
+    Private Shared Function Registered(jobs As DocumentJobs) As Integer
+        Return jobs.Insert("UK_INSERT", "@PS_ID", "@RESIDENT_ID", jobs.ResidentID, "@N_PS", "24020001/1481/0000/1/1", "@D_PS", New Date(2024, 2, 1),
+                           "@PRIZ_138", "2", "@IS_CONTRACT", 1, "@KVALK", "840")
+    End Function
+
+    Private Shared Sub DocumentCodes(jobs As DocumentJobs)
+        jobs.Insert("CONFIRM_DOC_NAMES_INSERT", "@RC", "@KOD", "02_3", "@NAMED", "Акт выполненных работ")
+    End Sub
+
+    ''' <summary>The document's fields as the user types them in the certificate card (181-И).</summary>
+    Private Shared Sub EnterDocument(d As FrmSPR_CONFIRMD_181I, nDoc As String, sum As String)
+        d.tbD_DOC.Text = "01.05.2024"
+        d.tbN_GTD.Text = nDoc
+        d.cmbKODD.SelectedIndex = d.cmbKODD.FindString("02_3")
+        d.cmbPRIZ_POST.SelectedIndex = 0
+        d.cmbKODS.SelectedIndex = d.cmbKODS.FindString("276")
+        d.cmbVALP.Text = "840"
+        d.tbSUMP.Text = sum
+        d.cmbVALK.Text = "840"
+        d.tbSUMK.Text = sum
+    End Sub
+
+    <Fact>
+    Public Sub AddConfirmingDocumentsCertificate_SavesItsFirstDocument() ' 9.4
+        Using jobs As New DocumentJobs(db)
+            DocumentCodes(jobs)
+            Dim ps = Registered(jobs)
+            Dim frm = jobs.Open(Of FrmMDI_SPD)(MDI.MDIForm.SPD)
+            Dim number As String = Nothing
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmSPR_CONFIRMD_181I)(
+                    Sub(d)
+                        d.cmbUK.SelectedValue = ps
+                        number = d.tbNumberSpravki.Text
+                        d.tbD_PRED.Text = "02.05.2024"
+                        EnterDocument(d, "А-1", "70")
+                        d.cmdAdd.PerformClick()
+                    End Sub)
+                frm.Add("2")
+                Assert.True(answers.Texts.Count = 2, String.Join(" | ", answers.Texts))
+                Assert.Contains("Справка добавлена.", answers.Texts(0))
+                Assert.Contains("Очистить информацию в полях ввода?", answers.Texts(1))
+            End Using
+            Dim row = jobs.Rows("SPR_CONFIRM_SELECT_PD_181I", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single()
+            Assert.Equal(number, CStr(row("SPR_ID")))
+            Assert.Equal(ps, CInt(row("PS_ID")))
+            Assert.Equal("А-1", CStr(row("N_GTD")))
+            Assert.Equal("02_3", CStr(row("KODD")))
+            Assert.Equal(70D, CDec(row("SUMP")))
         End Using
     End Sub
 
