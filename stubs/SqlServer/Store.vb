@@ -314,6 +314,7 @@ Public Class SqlStore
         For Each a In args
             If Not a.Name.StartsWith("#") Then passed(a.Name) = a.Value
         Next
+        passed.Remove(column)
         Dim max = 0L
         Dim t As Table = Nothing
         If tables.TryGetValue(tableName, t) Then

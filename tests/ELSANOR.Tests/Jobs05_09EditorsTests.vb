@@ -198,6 +198,66 @@ Public Class Jobs05_09EditorsTests
         End Using
     End Sub
 
+    ''' <summary>A document of certificate 5 under the UK (181-И), as FrmSPR_CONFIRMD_181I saves it.</summary>
+    Private Shared Function Document(jobs As DocumentJobs, ps As Integer) As Integer
+        Return jobs.Insert("SPR_CONFIRM_INSERT", "@PD_ID", "@RESIDENT_ID", jobs.ResidentID, "@SPR_ID", 5, "@PS_ID", ps, "@PRIZ_138", "2",
+                           "@NPP", 1, "@D_PRED", New Date(2024, 5, 2), "@N_GTD", "А-1", "@D_DOC", New Date(2024, 5, 1), "@KODD", "02_3",
+                           "@KODS", "276", "@PRIZ_POST", "1", "@VALP", "840", "@SUMP", 70D, "@VALK", "840", "@SUMK", 70D)
+    End Function
+
+    <Fact>
+    Public Sub AddDocumentToTheCurrentCertificate_NumbersItNext() ' 9.5
+        Using jobs As New DocumentJobs(db)
+            DocumentCodes(jobs)
+            Dim ps = Registered(jobs)
+            Dim first = Document(jobs, ps)
+            Dim frm = jobs.Open(Of FrmMDI_SPD)(MDI.MDIForm.SPD)
+            Dim npp As String = Nothing
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmSPR_CONFIRMD_181I)(
+                    Sub(d)
+                        npp = d.tbNPP.Text
+                        EnterDocument(d, "А-2", "80")
+                        d.cmdAdd.PerformClick()
+                    End Sub)
+                frm.AddPD()
+                Assert.True(answers.Texts.Count >= 1, String.Join(" | ", answers.Texts))
+                Assert.True(answers.Texts(0).Contains("Подтверждающий документ добавлен."), String.Join(" | ", answers.Texts))
+            End Using
+            Assert.Equal("2", npp)
+            Dim added = jobs.Rows("SPR_CONFIRM_SELECT_PD_181I", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single(Function(r) CInt(r("PD_ID")) <> first)
+            Assert.Equal(5, CInt(added("SPR_ID")))
+            Assert.Equal(2, CInt(added("NPP")))
+            Assert.Equal("А-2", CStr(added("N_GTD")))
+            Assert.Equal(80D, CDec(added("SUMP")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EditDocumentOfACertificate_SavesTheChangedCard() ' 9.6
+        Using jobs As New DocumentJobs(db)
+            DocumentCodes(jobs)
+            Dim a = Document(jobs, Registered(jobs))
+            Dim frm = jobs.Open(Of FrmMDI_SPD)(MDI.MDIForm.SPD)
+            Dim shown As String = Nothing
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmSPR_CONFIRMD_181I)(
+                    Sub(d)
+                        shown = d.tbN_GTD.Text & " " & d.cmbKODD.Text & " " & d.tbSUMP.Text
+                        d.tbSUMP.Text = "75"
+                        d.tbSUMK.Text = "75"
+                        d.cmdAdd.PerformClick()
+                    End Sub)
+                frm.Edit()
+                Assert.True(answers.Texts.Count = 1, String.Join(" | ", answers.Texts))
+            End Using
+            Assert.Equal("А-1 02_3 70", shown)
+            Dim row = jobs.Rows("SPR_CONFIRM_SELECT_BY_ID", "@PD_ID", a).Rows(0)
+            Assert.Equal(75D, CDec(row("SUMP")))
+            Assert.Equal(75D, CDec(row("SUMK")))
+        End Using
+    End Sub
+
     ' The list of violated norms, as the UK card opens it when the check flags norms (FrmUK_Contract.10.vb:279): the
     ' flagged points come up enabled and ticked (chk*_EnabledChanged), the others stay off; «Включить» writes the
     ' ticks back to the card's flags and answers OK, and refuses when nothing is ticked.
