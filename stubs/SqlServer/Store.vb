@@ -83,6 +83,7 @@ Public Class SqlStore
             If CallFunction(name, args, res) Then Return res
             If name = "DOCUMENTS_CLOSE_OPEN" Then Return CloseOpenDocuments(args)
             If name = "VIDOP_UPDATE_PR" Then Return SetOperationCodeFlag(args)
+            If name = "SPR_CONFIRM_EXCLUDE_PD_FROM_SPR" Then Return ExcludeFromCertificate(args)
             Dim def = name.IndexOf("_DEF_", StringComparison.Ordinal)
             If def < 0 Then def = name.IndexOf("_SELECT_NEXT_", StringComparison.Ordinal)
             If def > 0 AndAlso procs.ContainsKey(name) AndAlso procs(name).Sets.Count = 1 AndAlso procs(name).Sets(0).Count = 1 Then
@@ -302,6 +303,29 @@ Public Class SqlStore
         Dim rs As New ResultSet()
         rs.Columns.Add("RC")
         rs.Rows.Add(New Object() {0})
+        res.Sets.Add(rs)
+        Return res
+    End Function
+
+    ''' <summary>SPR_CONFIRM_EXCLUDE_PD_FROM_SPR: the document @PD_ID leaves its certificate (SPR_ID and NPP cleared);
+    ''' returns 15 when there is no such document, 20 when it is in no certificate.</summary>
+    Private Function ExcludeFromCertificate(args As List(Of SqlArg)) As CallResult
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim t As Table = Nothing
+        Dim rc = 15
+        If tables.TryGetValue("SPR_CONFIRM", t) Then
+            For Each r In t.Rows.Where(Function(x) Normal(Cell(x, "PD_ID")) = Normal(passed("PD_ID")))
+                rc = If(TypeOf Cell(r, "SPR_ID") Is DBNull, 20, 0)
+                r("SPR_ID") = DBNull.Value
+                r("NPP") = DBNull.Value
+            Next
+            Save()
+        End If
+        Dim res As New CallResult()
+        res.Status = rc
+        Dim rs As New ResultSet()
+        rs.Columns.Add("RC")
+        rs.Rows.Add(New Object() {rc})
         res.Sets.Add(rs)
         Return res
     End Function

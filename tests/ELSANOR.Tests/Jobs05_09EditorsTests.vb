@@ -258,6 +258,21 @@ Public Class Jobs05_09EditorsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ExcludeDocumentFromItsCertificate_KeepsTheDocument() ' 9.7
+        Using jobs As New DocumentJobs(db)
+            Dim a = Document(jobs, Registered(jobs))
+            Dim frm = jobs.Open(Of FrmMDI_PD)(MDI.MDIForm.PD)
+
+            jobs.Answering(Sub() frm.Exclude(), DialogResult.Yes)
+
+            Assert.Equal(1, jobs.Messages.Count)
+            Dim row = jobs.Rows("SPR_CONFIRM_SELECT_BY_ID", "@PD_ID", a).Rows(0)
+            Assert.True(IsDBNull(row("SPR_ID")))
+            Assert.Equal("А-1", CStr(row("N_GTD")))
+        End Using
+    End Sub
+
     ' The list of violated norms, as the UK card opens it when the check flags norms (FrmUK_Contract.10.vb:279): the
     ' flagged points come up enabled and ticked (chk*_EnabledChanged), the others stay off; «Включить» writes the
     ' ticks back to the card's flags and answers OK, and refuses when nothing is ticked.
