@@ -26,7 +26,7 @@ Public Class Jobs05_09EditorsTests
         Dim kind = jobs.Insert("VID_KONTR_INSERT", "@KOD", "@TYPE", 4, "@NAMEVID", "Контракт")
         Return jobs.Insert("DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", jobs.ResidentID, "@DOG_NPP", 1, "@LAST_DOG_NPP", 1, "@IS_CONTRACT", 1,
                            "@VID_KONTR", CStr(kind), "@PARTNER_ID", partnerID, "@N_KONTR", "К-1", "@D_KONTR", New Date(2024, 1, 10), "@KVALK", "840",
-                           "@SUMK", 1000D, "@D_END", New Date(2025, 12, 31))
+                           "@SUMK", 1000D, "@NAMEV", "Доллар США", "@D_END", New Date(2025, 12, 31))
     End Function
 
     Private Shared Function Contracts(jobs As DocumentJobs) As DataRow()
@@ -145,10 +145,11 @@ Public Class Jobs05_09EditorsTests
         End Using
     End Sub
 
-    ''' <summary>A UK (181-И) of the client's contract, as FrmUK_Contract saves it.</summary>
+    ''' <summary>A UK (181-И) of a contract of the client, as FrmUK_Contract saves it.</summary>
     Private Shared Function Registered(jobs As DocumentJobs) As Integer
+        Dim dogovor = Contract(jobs, Partner(jobs))
         Return jobs.Insert("UK_INSERT", "@PS_ID", "@RESIDENT_ID", jobs.ResidentID, "@N_PS", "24020001/1481/0000/1/1", "@D_PS", New Date(2024, 2, 1),
-                           "@PRIZ_138", "2", "@IS_CONTRACT", 1, "@KVALK", "840")
+                           "@PRIZ_138", "2", "@IS_CONTRACT", 1, "@KVALK", "840", "@DOG_ID", dogovor, "@DOG_NPP", 1)
     End Function
 
     Private Shared Sub DocumentCodes(jobs As DocumentJobs)
@@ -255,6 +256,40 @@ Public Class Jobs05_09EditorsTests
             Dim row = jobs.Rows("SPR_CONFIRM_SELECT_BY_ID", "@PD_ID", a).Rows(0)
             Assert.Equal(75D, CDec(row("SUMP")))
             Assert.Equal(75D, CDec(row("SUMK")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AddConfirmingDocument_SavesTheDocumentOfTheChosenUK() ' 9.3
+        Using jobs As New DocumentJobs(db)
+            DocumentCodes(jobs)
+            Dim ps = Registered(jobs)
+            Dim frm = jobs.Open(Of FrmMDI_PD)(MDI.MDIForm.PD)
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmPDD)(
+                    Sub(d)
+                        d.cmbPS.SelectedIndex = d.cmbPS.FindStringExact("24020001/1481/0000/1/1")
+                        d.cmbPRIZ_138.SelectedIndex = 2
+                        d.tbD_DOC.Text = "01.05.2024"
+                        d.tbN_GTD.Text = "А-3"
+                        d.cmbKODD.SelectedIndex = d.cmbKODD.FindString("02_3")
+                        d.cmbPRIZ_POST.SelectedIndex = 0
+                        d.cmbKODS.SelectedIndex = d.cmbKODS.FindString("276")
+                        d.cmbVALP.SelectedIndex = d.cmbVALP.FindStringExact("840")
+                        d.tbSUMP.Text = "90"
+                        d.cmbVALK.SelectedIndex = d.cmbVALK.FindStringExact("840")
+                        d.tbSUMK.Text = "90"
+                        d.cmdAdd.PerformClick()
+                    End Sub)
+                frm.Add()
+                Assert.True(answers.Texts.Count = 1, String.Join(" | ", answers.Texts))
+                Assert.True(answers.Texts(0).Contains("Подтверждающий документ добавлен."), answers.Texts(0))
+            End Using
+            Dim row = jobs.Rows("SPR_CONFIRM_SELECT_PD_181I", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single()
+            Assert.Equal(ps, CInt(row("PS_ID")))
+            Assert.True(IsDBNull(row("SPR_ID")))
+            Assert.Equal("А-3", CStr(row("N_GTD")))
+            Assert.Equal(90D, CDec(row("SUMK")))
         End Using
     End Sub
 
