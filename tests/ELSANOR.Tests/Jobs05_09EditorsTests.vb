@@ -145,6 +145,46 @@ Public Class Jobs05_09EditorsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub PaymentThroughAnotherBank_AddedInTheContractCard_IsListedThere() ' 5.6
+        Using jobs As New DocumentJobs(db)
+            OperationCodes(jobs)
+            Dim a = Contract(jobs, Partner(jobs))
+            Dim frm = jobs.Open(Of FrmMDI_DOGOVOR)(MDI.MDIForm.Dogovor)
+            Dim listed = -1
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmDOGOVOR_Contract)(
+                    Sub(d)
+                        DocumentJobs.Handler(d, "btnAddOplata_Click", d.btnAddOplata, EventArgs.Empty)
+                        listed = CType(d.gridOPLATA_DOGOVOR, DataGridView).RowCount
+                    End Sub)
+                answers.Answer(Of FrmOPLATA_DOGOVORD)(
+                    Sub(p)
+                        p.cmbPRIZ_138.SelectedIndex = 2
+                        p.tbD_REFER.Text = "15.03.2024"
+                        p.cmbDIRECTION.SelectedIndex = p.cmbDIRECTION.FindString("1")
+                        p.cmbKODOP.SelectedIndex = p.cmbKODOP.FindStringExact("10100")
+                        p.cmbVALP.SelectedIndex = p.cmbVALP.FindStringExact("840")
+                        p.tbSUMP.Text = "400"
+                        p.cmbVALK.SelectedIndex = p.cmbVALK.FindStringExact("840")
+                        p.tbSUMK.Text = "400"
+                        p.cmbKODS.SelectedIndex = p.cmbKODS.FindString("276")
+                        p.tbREGNB1.Text = "2000"
+                        p.tbREGNB2.Text = "0000"
+                        p.btnSave.PerformClick()
+                    End Sub)
+                frm.Edit()
+                Assert.True(answers.Texts.Count = 1, String.Join(" | ", answers.Texts))
+                Assert.Contains("Информация платежа другого Банка добавлена в базу данных.", answers.Texts(0))
+            End Using
+            Assert.Equal(1, listed)
+            Dim row = jobs.Rows("OPLATA_DOGOVOR_SELECT", "@RESIDENT_ID", jobs.ResidentID, "@DOG_ID", a).Rows.Cast(Of DataRow).Single()
+            Assert.Equal(400D, CDec(row("SUMP")))
+            Assert.Equal("10100", CStr(row("KODOP")))
+            Assert.Equal("2000/0000", CStr(row("REGNB")))
+        End Using
+    End Sub
+
     ''' <summary>A UK (181-И) of a contract of the client, as FrmUK_Contract saves it.</summary>
     Private Shared Function Registered(jobs As DocumentJobs) As Integer
         Dim dogovor = Contract(jobs, Partner(jobs))
@@ -348,8 +388,8 @@ Public Class Jobs05_09EditorsTests
 
     ''' <summary>Operation codes (offered for payments under contracts: 10100 yes, 10200 no) and payment signs.</summary>
     Private Shared Sub OperationCodes(jobs As DocumentJobs)
-        jobs.Insert("VIDOP_INSERT", "@RC", "@TYPE", 0, "@KOD", "10100", "@NAMEOP", "Аванс", "@KODOP_FOR_KONTRAKT", "1")
-        jobs.Insert("VIDOP_INSERT", "@RC", "@TYPE", 0, "@KOD", "10200", "@NAMEOP", "Оплата", "@KODOP_FOR_KONTRAKT", "0")
+        jobs.Insert("VIDOP_INSERT", "@RC", "@TYPE", 0, "@KOD", "10100", "@NAMEOP", "Аванс", "@PRIZ_138", "2", "@KODOP_FOR_KONTRAKT", "1")
+        jobs.Insert("VIDOP_INSERT", "@RC", "@TYPE", 0, "@KOD", "10200", "@NAMEOP", "Оплата", "@PRIZ_138", "2", "@KODOP_FOR_KONTRAKT", "0")
         jobs.Insert("VID_OPLATA_DIRECTION_INSERT", "@RC", "@KOD", "1", "@NAME_DIRECTION", "зачисление")
         jobs.Insert("VID_OPLATA_DIRECTION_INSERT", "@RC", "@KOD", "2", "@NAME_DIRECTION", "списание")
     End Sub
