@@ -3,11 +3,11 @@ Imports System.Data.SqlClient
 Partial Module Common
 
     ''' <summary>
-    ''' These separators and all the gPath fields below have no initializer and stay Nothing until
-    ''' assigned, so code reading them must run after setup.
+    ''' The separators of sums are those of the system's regional settings; all the gPath fields below
+    ''' have no initializer and stay Nothing until assigned, so code reading them must run after setup.
     ''' </summary>
-    Public strDecimalSymbol As String
-    Public strDigitGroupingSymbol As String
+    Public strDecimalSymbol As String = Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator
+    Public strDigitGroupingSymbol As String = Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberGroupSeparator
     Public gPathProtokol As String
     Public gPathF665 As String
     Public gPathF664 As String

@@ -510,6 +510,29 @@ Public Class Jobs05_09EditorsTests
     End Sub
 
     <Fact>
+    Public Sub OperationToPayment_OpensThePaymentCardFilledFromTheOperation() ' 8.8
+        Using jobs As New DocumentJobs(db)
+            OperationCodes(jobs)
+            jobs.Insert("VID_USLUG_INSERT", "@RC", "@KOD", "1", "@NAME_USLUG", "Услуги")
+            jobs.Insert("VID_DIRECTION_INSERT", "@RC", "@KOD", "1", "@NAME", "ввоз")
+            Operation(jobs)
+            Dim frm = jobs.Open(Of FrmMDI_VO)(MDI.MDIForm.VO)
+            Dim shown As String = Nothing, sum As Decimal
+            Using answers = New ModalAnswers()
+                answers.Answer(Of FrmOplataD)(
+                    Sub(d)
+                        shown = String.Join(" ", d.cmbKODOP.Text, d.cmbVALP.Text, d.cmbDIRECTION.Text)
+                        sum = CDec(d.tbSUMP.Text)
+                    End Sub)
+                frm.ToOplata()
+                Assert.False(answers.Texts.Any(Function(t) t.Contains("Ошибка")), String.Join(" | ", answers.Texts))
+            End Using
+            Assert.Equal("10100 840 1-зачисление", shown)
+            Assert.Equal(10D, sum)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub OperationCodeTuner_FromTheOperationCard_SavesTheCodesOfferedUnderContracts() ' FrmTunerVIDOP (FrmSPR_VAL_OPRD.5.vb:417)
         Using jobs As New DocumentJobs(db)
             OperationCodes(jobs)
