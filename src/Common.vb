@@ -3,8 +3,8 @@ Imports System.Data.SqlClient
 Partial Module Common
 
     ''' <summary>
-    ''' The separators of sums are those of the system's regional settings; all the gPath fields below
-    ''' have no initializer and stay Nothing until assigned, so code reading them must run after setup.
+    ''' The separators are those of the user's regional settings. The gPath fields below have no
+    ''' initializer and stay Nothing until assigned, so code reading them must run after setup.
     ''' </summary>
     Public strDecimalSymbol As String = Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator
     Public strDigitGroupingSymbol As String = Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberGroupSeparator

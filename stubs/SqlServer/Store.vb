@@ -97,6 +97,9 @@ Public Class SqlStore
             ' Registered contracts (UK_*) are the rows of the deal passports' table PS under the forms of 181-И.
             If tableName.Equals("UK", StringComparison.OrdinalIgnoreCase) Then tableName = "PS"
             Dim verb = sv.Item2
+            ' *_DEF_NPP (and *_DEF_NPP_BY_...): the next number among the rows of the entity before it.
+            Dim numberAt = name.IndexOf("_DEF_NPP", StringComparison.OrdinalIgnoreCase)
+            If numberAt > 0 Then tableName = name.Substring(0, numberAt) : verb = "DEF"
             ' A name without a verb whose line names a table (the schema queries) reads that table.
             If verb = "" AndAlso info.Table <> "" Then verb = "SELECT"
             Dim passed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
@@ -140,6 +143,14 @@ Public Class SqlStore
                         current(key) = newKey
                     End If
                     AddRow(tableName, t, current)
+                Case "DEF"
+                    ' *_DEF_NPP: the next number (NPP) after the highest of the rows matching the passed client.
+                    Dim last = t.Rows.Where(Function(r) Matches(r, passed, t)).Select(Function(r) Normal(Cell(r, "NPP"))).
+                        Select(Function(v) If(Decimal.TryParse(v, NumberStyles.Float, CultureInfo.InvariantCulture, Nothing), Decimal.Parse(v, CultureInfo.InvariantCulture), 0D)).DefaultIfEmpty(0D).Max()
+                    Dim rs As New ResultSet()
+                    rs.Columns.Add("NPP")
+                    rs.Rows.Add(New Object() {CInt(Math.Floor(last)) + 1})
+                    res.Sets.Add(rs)
                 Case "UPDATE", "SET", "DELETE", "CLOSE", "AUTHORISE"
                     Dim rows = t.Rows.Where(Function(r) IsKeyRow(r, passed, key)).ToList()
                     For Each r In rows
@@ -162,7 +173,7 @@ Public Class SqlStore
             End Select
 
             ' Every other result set, and every set of the other verbs, is one row of the status answer.
-            Dim firstExtra = If(verb = "SELECT" OrElse verb = "SEL", 1, 0)
+            Dim firstExtra = If(verb = "SELECT" OrElse verb = "SEL" OrElse verb = "DEF", 1, 0)
             For s = firstExtra To info.Sets.Count - 1
                 Dim cols = If(info.Sets(s).Count > 0, info.Sets(s), New List(Of String) From {"RC"})
                 Dim rs As New ResultSet()
