@@ -97,6 +97,8 @@ Public Class SqlStore
             ' Registered contracts (UK_*) are the rows of the deal passports' table PS under the forms of 181-И.
             If tableName.Equals("UK", StringComparison.OrdinalIgnoreCase) Then tableName = "PS"
             Dim verb = sv.Item2
+            ' PS_UK_CONVERT brings a passport to the form of 181-И or back: its row takes the passed PRIZ_138.
+            If name = "PS_UK_CONVERT" Then tableName = "PS" : verb = "UPDATE"
             ' *_DEF_NPP (and *_DEF_NPP_BY_...): the next number among the rows of the entity before it.
             Dim numberAt = name.IndexOf("_DEF_NPP", StringComparison.OrdinalIgnoreCase)
             If numberAt > 0 Then tableName = name.Substring(0, numberAt) : verb = "DEF"

@@ -348,6 +348,21 @@ Public Class Jobs05_09EditorsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ConvertPassportTo181I_AfterTheUsersYes_ChangesItsForm() ' 6.15
+        Using jobs As New DocumentJobs(db)
+            Dim a = jobs.Insert("UK_INSERT", "@PS_ID", "@RESIDENT_ID", jobs.ResidentID, "@N_PS", "12100001/1481/0000/1/1", "@D_PS", New Date(2012, 10, 1),
+                                "@PRIZ_138", "1", "@IS_CONTRACT", 1)
+            Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+
+            jobs.Answering(Sub() frm.ToUK_ToPS(), DialogResult.Yes)
+
+            Assert.True(jobs.Messages.Count = 1, String.Join(" | ", jobs.Messages))
+            Assert.Contains("привести ПС 12100001/1481/0000/1/1 к форме Инструкции Банка России № 181-И", jobs.Messages(0))
+            Assert.Equal("2", CStr(jobs.Rows("UK_SELECT", "@PS_ID", a).Rows(0)("PRIZ_138")))
+        End Using
+    End Sub
+
     ' The list of violated norms, as the UK card opens it when the check flags norms (FrmUK_Contract.10.vb:279): the
     ' flagged points come up enabled and ticked (chk*_EnabledChanged), the others stay off; «Включить» writes the
     ' ticks back to the card's flags and answers OK, and refuses when nothing is ticked.
