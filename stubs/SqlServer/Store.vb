@@ -94,10 +94,21 @@ Public Class SqlStore
             procs.TryGetValue(name, info)
             If name.EndsWith("_DEF_NUM_F", StringComparison.OrdinalIgnoreCase) AndAlso info IsNot Nothing AndAlso info.Sets.Count > 0 AndAlso
                info.Sets(0).Contains("NUM_F") Then Return NextFileNumber(name.Substring(0, name.Length - "_DEF_NUM_F".Length), args)
+            If name = "VIDOP_UPDATE_PR" Then Return SetOperationCodeFlag(args)
+            If name = "SPR_CONFIRM_EXCLUDE_PD_FROM_SPR" Then Return ExcludeFromCertificate(args)
+            Dim def = name.IndexOf("_DEF_", StringComparison.Ordinal)
+            If def < 0 Then def = name.IndexOf("_SELECT_NEXT_", StringComparison.Ordinal)
+            If def > 0 AndAlso procs.ContainsKey(name) AndAlso procs(name).Sets.Count = 1 AndAlso procs(name).Sets(0).Count = 1 Then
+                Return NextNumber(name.Substring(0, def), procs(name).Sets(0)(0), args)
+            End If
             If info Is Nothing Then info = New ProcInfo With {.Table = ""}
             Dim sv = Split(name)
             Dim tableName = If(info.Table <> "", info.Table, sv.Item1)
+            ' Registered contracts (UK_*) are the rows of the deal passports' table PS under the forms of 181-И.
+            If tableName.Equals("UK", StringComparison.OrdinalIgnoreCase) Then tableName = "PS"
             Dim verb = sv.Item2
+            ' PS_UK_CONVERT brings a passport to the form of 181-И or back: its row takes the passed PRIZ_138.
+            If name = "PS_UK_CONVERT" Then tableName = "PS" : verb = "UPDATE"
             ' *_DEF_NPP (and *_DEF_NPP_BY_...): the next number among the rows of the entity before it.
             Dim numberAt = name.IndexOf("_DEF_NPP", StringComparison.OrdinalIgnoreCase)
             If numberAt > 0 Then tableName = name.Substring(0, numberAt) : verb = "DEF"
@@ -432,6 +443,79 @@ Public Class SqlStore
         If rs.Columns.Count = 0 Then rs.Columns.Add("N_PS")
         Dim res As New CallResult()
         res.Sets.Add(rs)
+        Return res
+    End Function
+
+    ''' <summary>VIDOP_UPDATE_PR: the code @KOD of the operation codes gets @PR in its flag column named by @PR_NAME
+    ''' (the list of codes a form offers, FrmTunerVIDOP).</summary>
+    Private Function SetOperationCodeFlag(args As List(Of SqlArg)) As CallResult
+        Dim passed = args.ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim t As Table = Nothing
+        If tables.TryGetValue("VIDOP", t) Then
+            Dim column = TdsType.ToText(passed("PR_NAME")).Trim()
+            For Each r In t.Rows.Where(Function(x) Normal(Cell(x, "KOD")) = Normal(passed("KOD")))
+                r(column) = passed("PR")
+            Next
+            AddColumn(t, column)
+            Save()
+        End If
+        Dim res As New CallResult()
+        Dim rs As New ResultSet()
+        rs.Columns.Add("RC")
+        rs.Rows.Add(New Object() {0})
+        res.Sets.Add(rs)
+        Return res
+    End Function
+
+    ''' <summary>SPR_CONFIRM_EXCLUDE_PD_FROM_SPR: the document @PD_ID leaves its certificate (SPR_ID and NPP cleared);
+    ''' returns 15 when there is no such document, 20 when it is in no certificate.</summary>
+    Private Function ExcludeFromCertificate(args As List(Of SqlArg)) As CallResult
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim t As Table = Nothing
+        Dim rc = 15
+        If tables.TryGetValue("SPR_CONFIRM", t) Then
+            For Each r In t.Rows.Where(Function(x) Normal(Cell(x, "PD_ID")) = Normal(passed("PD_ID")))
+                rc = If(TypeOf Cell(r, "SPR_ID") Is DBNull, 20, 0)
+                r("SPR_ID") = DBNull.Value
+                r("NPP") = DBNull.Value
+            Next
+            Save()
+        End If
+        Dim res As New CallResult()
+        res.Status = rc
+        Dim rs As New ResultSet()
+        rs.Columns.Add("RC")
+        rs.Rows.Add(New Object() {rc})
+        res.Sets.Add(rs)
+        Return res
+    End Function
+
+    ''' <summary>A *_DEF_* or *_SELECT_NEXT_* procedure of one answer column (SPR_VAL_OPR_DEF_SPR_ID, OPLATA_DEF_NPP,
+    ''' SPR_CONFIRM_SELECT_NEXT_SPR_ID, ...): the next free number of that column among the rows of its table that match
+    ''' the passed parameters, as its answer and its OUTPUT parameter.</summary>
+    Private Function NextNumber(tableName As String, column As String, args As List(Of SqlArg)) As CallResult
+        Dim passed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+        For Each a In args
+            If Not a.Name.StartsWith("#") Then passed(a.Name) = a.Value
+        Next
+        passed.Remove(column)
+        Dim max = 0L
+        Dim t As Table = Nothing
+        If tables.TryGetValue(tableName, t) Then
+            For Each r In t.Rows.Where(Function(x) Matches(x, passed, t))
+                Dim v = Cell(r, column)
+                Dim n As Long
+                If Not TypeOf v Is DBNull AndAlso Long.TryParse(TdsType.ToText(v), n) Then max = Math.Max(max, n)
+            Next
+        End If
+        Dim res As New CallResult()
+        Dim rs As New ResultSet()
+        rs.Columns.Add(column)
+        rs.Rows.Add(New Object() {CInt(max + 1)})
+        res.Sets.Add(rs)
+        For Each a In args.Where(Function(x) x.IsOutput)
+            res.Outputs(a.Name) = CInt(max + 1)
+        Next
         Return res
     End Function
 

@@ -1,0 +1,585 @@
+' Groups 5, 6, 8 and 9: the editors of contracts, registered contracts (УК/ПС), currency operations and
+' confirming documents, opened from their list windows as the program opens them; what they save is read back.
+
+<Collection("Database")>
+Public Class Jobs05_09EditorsTests
+    Private ReadOnly db As DatabaseFixture
+
+    Public Sub New(db As DatabaseFixture)
+        Me.db = db
+    End Sub
+
+    ''' <summary>
+    ''' A foreign counterparty of the client, as the reference book saves it, and the reference lists a contract card
+    ''' reads (kinds of contracts and credit agreements, services, repayment-term codes).
+    ''' </summary>
+    Private Shared Function Partner(jobs As DocumentJobs) As Integer
+        jobs.Insert("VID_KONTR_INSERT", "@KOD", "@TYPE", 4, "@NAMEVID", "Контракт")
+        jobs.Insert("VID_KONTR_INSERT", "@KOD", "@TYPE", 2, "@NAMEVID", "Кредитный договор")
+        jobs.Insert("VID_USLUG_INSERT", "@RC", "@KOD", "1", "@NAME_USLUG", "Услуги")
+        jobs.Insert("POGASHEN_INSERT", "@RC", "@KOD", "1", "@NAMEPOG", "до 30 дней")
+        Return jobs.Insert("IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", jobs.ResidentID, "@NAMEP", "Lieferant GmbH", "@KODS", "276", "@TYPE", "1", "@NAME_TYPE", "Юридическое лицо")
+    End Function
+
+    ''' <summary>A contract (of a kind of its own) with its counterparty, as FrmDOGOVOR_Contract saves it.</summary>
+    Private Shared Function Contract(jobs As DocumentJobs, partnerID As Integer) As Integer
+        Dim kind = jobs.Insert("VID_KONTR_INSERT", "@KOD", "@TYPE", 4, "@NAMEVID", "Контракт")
+        Return jobs.Insert("DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", jobs.ResidentID, "@DOG_NPP", 1, "@LAST_DOG_NPP", 1, "@IS_CONTRACT", 1,
+                           "@VID_KONTR", CStr(kind), "@PARTNER_ID", partnerID, "@N_KONTR", "К-1", "@D_KONTR", New Date(2024, 1, 10), "@KVALK", "840",
+                           "@SUMK", 1000D, "@NAMEV", "Доллар США", "@D_END", New Date(2025, 12, 31))
+    End Function
+
+    Private Shared Function Contracts(jobs As DocumentJobs) As DataRow()
+        Return jobs.Rows("DOGOVOR_SELECT", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub AddContract_SavesTheContractEnteredInItsCard() ' 5.2
+        Using jobs As New DocumentJobs(db)
+            Dim partnerID = Partner(jobs)
+            Dim frm = jobs.Open(Of FrmMDI_DOGOVOR)(MDI.MDIForm.Dogovor)
+            Using answers = New ModalAnswers().Answer(Of FrmDOGOVOR_Contract)(
+                Sub(d)
+                    d.cmbListInPartner.SelectedIndex = 0
+                    d.tbN_KONTR.Text = "К-52"
+                    d.tbD_KONTR.Text = "10.01.2024"
+                    d.cmbKVALK.SelectedIndex = d.cmbKVALK.FindStringExact("840")
+                    d.tbSUMK.Text = "1500"
+                    d.tbD_END.Text = "31.12.2025"
+                    d.btnSave.PerformClick()
+                End Sub)
+                frm.Add(True)
+                Assert.True(answers.Texts.Count = 1, String.Join(" | ", answers.Texts))
+                Assert.Contains("Контракт добавлен.", answers.Texts(0))
+            End Using
+            Dim row = Contracts(jobs).Single()
+            Assert.Equal("К-52", CStr(row("N_KONTR")))
+            Assert.Equal(New Date(2024, 1, 10), CDate(row("D_KONTR")))
+            Assert.Equal(1500D, CDec(row("SUMK")))
+            Assert.Equal("840", CStr(row("KVALK")))
+            Assert.Equal(partnerID, CInt(row("PARTNER_ID")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AddCreditAgreement_SavesTheAgreementEnteredInItsCard() ' 5.3
+        Using jobs As New DocumentJobs(db)
+            Dim partnerID = Partner(jobs)
+            Dim frm = jobs.Open(Of FrmMDI_DOGOVOR)(MDI.MDIForm.Dogovor)
+            Dim kind As String = Nothing
+            Using answers = New ModalAnswers().Answer(Of FrmDOGOVOR_Credit)(
+                Sub(d)
+                    kind = d.cmbKodContract.Text.Substring(0, 1)
+                    d.cmbListInPartner.SelectedIndex = 0
+                    d.tbN_KONTR.Text = "КД-53"
+                    d.tbD_KONTR.Text = "11.01.2024"
+                    d.cmbKVALK.SelectedIndex = d.cmbKVALK.FindStringExact("978")
+                    d.tbSUMK.Text = "2500"
+                    d.tbD_END.Text = "31.12.2026"
+                    d.cmbF2_R3_G10.SelectedIndex = 0
+                    d.btnSave.PerformClick()
+                End Sub)
+                frm.Add(False)
+                Assert.True(answers.Texts.Count = 1, String.Join(" | ", answers.Texts))
+                Assert.Contains("добавлен", answers.Texts(0))
+            End Using
+            Dim row = Contracts(jobs).Single()
+            Assert.Equal("КД-53", CStr(row("N_KONTR")))
+            Assert.Equal(kind, CStr(row("VID_KONTR")))
+            Assert.Equal(2500D, CDec(row("SUMK")))
+            Assert.Equal("978", CStr(row("KVALK")))
+            Assert.Equal(partnerID, CInt(row("PARTNER_ID")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AddAddendum_SavesANewVersionOfTheCurrentContract() ' 5.4
+        Using jobs As New DocumentJobs(db)
+            Dim a = Contract(jobs, Partner(jobs))
+            Dim frm = jobs.Open(Of FrmMDI_DOGOVOR)(MDI.MDIForm.Dogovor)
+            Dim shown As String = Nothing
+            Using answers = New ModalAnswers().Answer(Of FrmDOGOVOR_Contract)(
+                Sub(d)
+                    shown = d.tbN_KONTR.Text
+                    Assert.True(d.tbN_KONTR.ReadOnly)
+                    d.tbN_DOPSOGL.Text = "1"
+                    d.tbD_DOPSOGL.Text = "01.03.2024"
+                    d.tbSUMK.Text = "1200"
+                    d.btnSave.PerformClick()
+                End Sub)
+                frm.AddNPP()
+                Assert.True(answers.Texts.Count = 1, String.Join(" | ", answers.Texts))
+                Assert.Contains("Дополнительное соглашение к контракту добавлено.", answers.Texts(0))
+            End Using
+            Assert.Equal("К-1", shown)
+            Dim addendum = Contracts(jobs).Single(Function(r) Not IsDBNull(r("N_DOPSOGL")))
+            Assert.Equal(a, CInt(addendum("DOG_ID_ORIGINAL")))
+            Assert.Equal("К-1", CStr(addendum("N_KONTR")))
+            Assert.Equal(New Date(2024, 3, 1), CDate(addendum("D_DOPSOGL")))
+            Assert.Equal(1200D, CDec(addendum("SUMK")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EditContract_SavesTheChangedCard() ' 5.5
+        Using jobs As New DocumentJobs(db)
+            Dim a = Contract(jobs, Partner(jobs))
+            Dim frm = jobs.Open(Of FrmMDI_DOGOVOR)(MDI.MDIForm.Dogovor)
+            Dim shown As String = Nothing
+            Using answers = New ModalAnswers().Answer(Of FrmDOGOVOR_Contract)(
+                Sub(d)
+                    shown = d.tbSUMK.Text & " " & d.cmbKVALK.Text & " " & d.tbD_END.Text
+                    d.tbSUMK.Text = "3000"
+                    d.tbPRIM_PREDMET.Text = "Поставка станков"
+                    d.btnSave.PerformClick()
+                End Sub)
+                frm.Edit()
+                Assert.True(answers.Texts.Count = 1, String.Join(" | ", answers.Texts))
+                Assert.True(answers.Texts(0).Contains("Контракт изменён."), answers.Texts(0))
+            End Using
+            Assert.Equal("1000 840 31.12.2025", shown)
+            Dim row = Contracts(jobs).Single()
+            Assert.Equal(a, CInt(row("DOG_ID")))
+            Assert.Equal(3000D, CDec(row("SUMK")))
+            Assert.Equal("Поставка станков", CStr(row("PRIM_PREDMET")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PaymentThroughAnotherBank_AddedInTheContractCard_IsListedThere() ' 5.6
+        Using jobs As New DocumentJobs(db)
+            OperationCodes(jobs)
+            Dim a = Contract(jobs, Partner(jobs))
+            Dim frm = jobs.Open(Of FrmMDI_DOGOVOR)(MDI.MDIForm.Dogovor)
+            Dim listed = -1
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmDOGOVOR_Contract)(
+                    Sub(d)
+                        DocumentJobs.Handler(d, "btnAddOplata_Click", d.btnAddOplata, EventArgs.Empty)
+                        listed = CType(d.gridOPLATA_DOGOVOR, DataGridView).RowCount
+                    End Sub)
+                answers.Answer(Of FrmOPLATA_DOGOVORD)(
+                    Sub(p)
+                        p.cmbPRIZ_138.SelectedIndex = 2
+                        p.tbD_REFER.Text = "15.03.2024"
+                        p.cmbDIRECTION.SelectedIndex = p.cmbDIRECTION.FindString("1")
+                        p.cmbKODOP.SelectedIndex = p.cmbKODOP.FindStringExact("10100")
+                        p.cmbVALP.SelectedIndex = p.cmbVALP.FindStringExact("840")
+                        p.tbSUMP.Text = "400"
+                        p.cmbVALK.SelectedIndex = p.cmbVALK.FindStringExact("840")
+                        p.tbSUMK.Text = "400"
+                        p.cmbKODS.SelectedIndex = p.cmbKODS.FindString("276")
+                        p.tbREGNB1.Text = "2000"
+                        p.tbREGNB2.Text = "0000"
+                        p.btnSave.PerformClick()
+                    End Sub)
+                frm.Edit()
+                Assert.True(answers.Texts.Count = 1, String.Join(" | ", answers.Texts))
+                Assert.Contains("Информация платежа другого Банка добавлена в базу данных.", answers.Texts(0))
+            End Using
+            Assert.Equal(1, listed)
+            Dim row = jobs.Rows("OPLATA_DOGOVOR_SELECT", "@RESIDENT_ID", jobs.ResidentID, "@DOG_ID", a).Rows.Cast(Of DataRow).Single()
+            Assert.Equal(400D, CDec(row("SUMP")))
+            Assert.Equal("10100", CStr(row("KODOP")))
+            Assert.Equal("2000/0000", CStr(row("REGNB")))
+        End Using
+    End Sub
+
+    ''' <summary>A UK (181-И) of a contract of the client, as FrmUK_Contract saves it.</summary>
+    Private Shared Function Registered(jobs As DocumentJobs) As Integer
+        Dim dogovor = Contract(jobs, Partner(jobs))
+        Return jobs.Insert("UK_INSERT", "@PS_ID", "@RESIDENT_ID", jobs.ResidentID, "@N_PS", "24020001/1481/0000/1/1", "@D_PS", New Date(2024, 2, 1),
+                           "@PRIZ_138", "2", "@IS_CONTRACT", 1, "@KVALK", "840", "@DOG_ID", dogovor, "@DOG_NPP", 1)
+    End Function
+
+    Private Shared Sub DocumentCodes(jobs As DocumentJobs)
+        jobs.Insert("CONFIRM_DOC_NAMES_INSERT", "@RC", "@KOD", "02_3", "@NAMED", "Акт выполненных работ")
+    End Sub
+
+    ''' <summary>The document's fields as the user types them in the certificate card (181-И).</summary>
+    Private Shared Sub EnterDocument(d As FrmSPR_CONFIRMD_181I, nDoc As String, sum As String)
+        d.tbD_DOC.Text = "01.05.2024"
+        d.tbN_GTD.Text = nDoc
+        d.cmbKODD.SelectedIndex = d.cmbKODD.FindString("02_3")
+        d.cmbPRIZ_POST.SelectedIndex = 0
+        d.cmbKODS.SelectedIndex = d.cmbKODS.FindString("276")
+        d.cmbVALP.Text = "840"
+        d.tbSUMP.Text = sum
+        d.cmbVALK.Text = "840"
+        d.tbSUMK.Text = sum
+    End Sub
+
+    <Fact>
+    Public Sub AddConfirmingDocumentsCertificate_SavesItsFirstDocument() ' 9.4
+        Using jobs As New DocumentJobs(db)
+            DocumentCodes(jobs)
+            Dim ps = Registered(jobs)
+            Dim frm = jobs.Open(Of FrmMDI_SPD)(MDI.MDIForm.SPD)
+            Dim number As String = Nothing
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmSPR_CONFIRMD_181I)(
+                    Sub(d)
+                        d.cmbUK.SelectedValue = ps
+                        number = d.tbNumberSpravki.Text
+                        d.tbD_PRED.Text = "02.05.2024"
+                        EnterDocument(d, "А-1", "70")
+                        d.cmdAdd.PerformClick()
+                    End Sub)
+                frm.Add("2")
+                Assert.True(answers.Texts.Count = 2, String.Join(" | ", answers.Texts))
+                Assert.Contains("Справка добавлена.", answers.Texts(0))
+                Assert.Contains("Очистить информацию в полях ввода?", answers.Texts(1))
+            End Using
+            Dim row = jobs.Rows("SPR_CONFIRM_SELECT_PD_181I", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single()
+            Assert.Equal(number, CStr(row("SPR_ID")))
+            Assert.Equal(ps, CInt(row("PS_ID")))
+            Assert.Equal("А-1", CStr(row("N_GTD")))
+            Assert.Equal("02_3", CStr(row("KODD")))
+            Assert.Equal(70D, CDec(row("SUMP")))
+        End Using
+    End Sub
+
+    ''' <summary>A document of certificate 5 under the UK (181-И), as FrmSPR_CONFIRMD_181I saves it.</summary>
+    Private Shared Function Document(jobs As DocumentJobs, ps As Integer) As Integer
+        Return jobs.Insert("SPR_CONFIRM_INSERT", "@PD_ID", "@RESIDENT_ID", jobs.ResidentID, "@SPR_ID", 5, "@PS_ID", ps, "@PRIZ_138", "2",
+                           "@NPP", 1, "@D_PRED", New Date(2024, 5, 2), "@N_GTD", "А-1", "@D_DOC", New Date(2024, 5, 1), "@KODD", "02_3",
+                           "@KODS", "276", "@PRIZ_POST", "1", "@VALP", "840", "@SUMP", 70D, "@VALK", "840", "@SUMK", 70D)
+    End Function
+
+    <Fact>
+    Public Sub AddDocumentToTheCurrentCertificate_NumbersItNext() ' 9.5
+        Using jobs As New DocumentJobs(db)
+            DocumentCodes(jobs)
+            Dim ps = Registered(jobs)
+            Dim first = Document(jobs, ps)
+            Dim frm = jobs.Open(Of FrmMDI_SPD)(MDI.MDIForm.SPD)
+            Dim npp As String = Nothing
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmSPR_CONFIRMD_181I)(
+                    Sub(d)
+                        npp = d.tbNPP.Text
+                        EnterDocument(d, "А-2", "80")
+                        d.cmdAdd.PerformClick()
+                    End Sub)
+                frm.AddPD()
+                Assert.True(answers.Texts.Count >= 1, String.Join(" | ", answers.Texts))
+                Assert.True(answers.Texts(0).Contains("Подтверждающий документ добавлен."), String.Join(" | ", answers.Texts))
+            End Using
+            Assert.Equal("2", npp)
+            Dim added = jobs.Rows("SPR_CONFIRM_SELECT_PD_181I", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single(Function(r) CInt(r("PD_ID")) <> first)
+            Assert.Equal(5, CInt(added("SPR_ID")))
+            Assert.Equal(2, CInt(added("NPP")))
+            Assert.Equal("А-2", CStr(added("N_GTD")))
+            Assert.Equal(80D, CDec(added("SUMP")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EditDocumentOfACertificate_SavesTheChangedCard() ' 9.6
+        Using jobs As New DocumentJobs(db)
+            DocumentCodes(jobs)
+            Dim a = Document(jobs, Registered(jobs))
+            Dim frm = jobs.Open(Of FrmMDI_SPD)(MDI.MDIForm.SPD)
+            Dim shown As String = Nothing
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmSPR_CONFIRMD_181I)(
+                    Sub(d)
+                        shown = d.tbN_GTD.Text & " " & d.cmbKODD.Text & " " & d.tbSUMP.Text
+                        d.tbSUMP.Text = "75"
+                        d.tbSUMK.Text = "75"
+                        d.cmdAdd.PerformClick()
+                    End Sub)
+                frm.Edit()
+                Assert.True(answers.Texts.Count = 1, String.Join(" | ", answers.Texts))
+            End Using
+            Assert.Equal("А-1 02_3 70", shown)
+            Dim row = jobs.Rows("SPR_CONFIRM_SELECT_BY_ID", "@PD_ID", a).Rows(0)
+            Assert.Equal(75D, CDec(row("SUMP")))
+            Assert.Equal(75D, CDec(row("SUMK")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AddConfirmingDocument_SavesTheDocumentOfTheChosenUK() ' 9.3
+        Using jobs As New DocumentJobs(db)
+            DocumentCodes(jobs)
+            Dim ps = Registered(jobs)
+            Dim frm = jobs.Open(Of FrmMDI_PD)(MDI.MDIForm.PD)
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmPDD)(
+                    Sub(d)
+                        d.cmbPS.SelectedIndex = d.cmbPS.FindStringExact("24020001/1481/0000/1/1")
+                        d.cmbPRIZ_138.SelectedIndex = 2
+                        d.tbD_DOC.Text = "01.05.2024"
+                        d.tbN_GTD.Text = "А-3"
+                        d.cmbKODD.SelectedIndex = d.cmbKODD.FindString("02_3")
+                        d.cmbPRIZ_POST.SelectedIndex = 0
+                        d.cmbKODS.SelectedIndex = d.cmbKODS.FindString("276")
+                        d.cmbVALP.SelectedIndex = d.cmbVALP.FindStringExact("840")
+                        d.tbSUMP.Text = "90"
+                        d.cmbVALK.SelectedIndex = d.cmbVALK.FindStringExact("840")
+                        d.tbSUMK.Text = "90"
+                        d.cmdAdd.PerformClick()
+                    End Sub)
+                frm.Add()
+                Assert.True(answers.Texts.Count = 1, String.Join(" | ", answers.Texts))
+                Assert.True(answers.Texts(0).Contains("Подтверждающий документ добавлен."), answers.Texts(0))
+            End Using
+            Dim row = jobs.Rows("SPR_CONFIRM_SELECT_PD_181I", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single()
+            Assert.Equal(ps, CInt(row("PS_ID")))
+            Assert.True(IsDBNull(row("SPR_ID")))
+            Assert.Equal("А-3", CStr(row("N_GTD")))
+            Assert.Equal(90D, CDec(row("SUMK")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ExcludeDocumentFromItsCertificate_KeepsTheDocument() ' 9.7
+        Using jobs As New DocumentJobs(db)
+            Dim a = Document(jobs, Registered(jobs))
+            Dim frm = jobs.Open(Of FrmMDI_PD)(MDI.MDIForm.PD)
+
+            jobs.Answering(Sub() frm.Exclude(), DialogResult.Yes)
+
+            Assert.Equal(1, jobs.Messages.Count)
+            Dim row = jobs.Rows("SPR_CONFIRM_SELECT_BY_ID", "@PD_ID", a).Rows(0)
+            Assert.True(IsDBNull(row("SPR_ID")))
+            Assert.Equal("А-1", CStr(row("N_GTD")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ConvertPassportTo181I_AfterTheUsersYes_ChangesItsForm() ' 6.15
+        Using jobs As New DocumentJobs(db)
+            Dim a = jobs.Insert("UK_INSERT", "@PS_ID", "@RESIDENT_ID", jobs.ResidentID, "@N_PS", "12100001/1481/0000/1/1", "@D_PS", New Date(2012, 10, 1),
+                                "@PRIZ_138", "1", "@IS_CONTRACT", 1)
+            Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+
+            jobs.Answering(Sub() frm.ToUK_ToPS(), DialogResult.Yes)
+
+            Assert.True(jobs.Messages.Count = 1, String.Join(" | ", jobs.Messages))
+            Assert.Contains("привести ПС 12100001/1481/0000/1/1 к форме Инструкции Банка России № 181-И", jobs.Messages(0))
+            Assert.Equal("2", CStr(jobs.Rows("UK_SELECT", "@PS_ID", a).Rows(0)("PRIZ_138")))
+        End Using
+    End Sub
+
+    ' The list of violated norms, as the UK card opens it when the check flags norms (FrmUK_Contract.10.vb:279): the
+    ' flagged points come up enabled and ticked (chk*_EnabledChanged), the others stay off; «Включить» writes the
+    ' ticks back to the card's flags and answers OK, and refuses when nothing is ticked.
+    <Fact>
+    Public Sub ViolationsList_FromTheUKCard_ReturnsTheNormsTheUserKeeps()
+        FrmUK_Contract.FLAG_181_10_2_5 = True
+        FrmUK_Contract.FLAG_181_5_10 = True
+        Dim shown As String = Nothing, refused As Boolean
+        Try
+            Using answers As New ModalAnswers()
+                answers.Answer(Of FrmListViolations_PS)(
+                    Sub(f)
+                        shown = String.Join(" ", f.chk181_10_2_5.Enabled, f.chk181_10_2_5.Checked, f.chk181_5_10.Checked, f.chk181_5_7_1.Enabled, f.chk181_5_7_1.Checked)
+                        f.chk181_10_2_5.Checked = False
+                        f.chk181_5_10.Checked = False
+                        f.btnInclude.PerformClick()
+                        refused = f.Visible
+                        f.chk181_10_2_5.Checked = False
+                        f.chk181_5_10.Checked = True
+                        f.btnInclude.PerformClick()
+                    End Sub)
+                Using frm = New FrmListViolations_PS
+                    frm.NameFormFrom = "FrmUK_Contract"
+                    Assert.Equal(DialogResult.OK, frm.ShowDialog())
+                End Using
+                Assert.Equal(1, answers.Texts.Count)
+                Assert.Contains("Не указаны нормы нормативных правовых актов.", answers.Texts(0))
+            End Using
+            Assert.Equal("True True True False False", shown)
+            Assert.True(refused)
+            Assert.False(FrmUK_Contract.FLAG_181_10_2_5)
+            Assert.True(FrmUK_Contract.FLAG_181_5_10)
+        Finally
+            FrmUK_Contract.FLAG_181_10_2_5 = False
+            FrmUK_Contract.FLAG_181_5_10 = False
+        End Try
+    End Sub
+
+    ''' <summary>Operation codes (offered for payments under contracts: 10100 yes, 10200 no) and payment signs.</summary>
+    Private Shared Sub OperationCodes(jobs As DocumentJobs)
+        jobs.Insert("VIDOP_INSERT", "@RC", "@TYPE", 0, "@KOD", "10100", "@NAMEOP", "Аванс", "@PRIZ_138", "2", "@KODOP_FOR_KONTRAKT", "1")
+        jobs.Insert("VIDOP_INSERT", "@RC", "@TYPE", 0, "@KOD", "10200", "@NAMEOP", "Оплата", "@PRIZ_138", "2", "@KODOP_FOR_KONTRAKT", "0")
+        jobs.Insert("VID_OPLATA_DIRECTION_INSERT", "@RC", "@KOD", "1", "@NAME_DIRECTION", "зачисление")
+        jobs.Insert("VID_OPLATA_DIRECTION_INSERT", "@RC", "@KOD", "2", "@NAME_DIRECTION", "списание")
+    End Sub
+
+    <Fact>
+    Public Sub AddCurrencyOperationCertificate_SavesItsFirstOperation() ' 8.3
+        Using jobs As New DocumentJobs(db)
+            OperationCodes(jobs)
+            Dim frm = jobs.Open(Of FrmMDI_VO)(MDI.MDIForm.VO)
+            Dim number As String = Nothing
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmSPR_VAL_OPRD_181I)(
+                    Sub(d)
+                        number = d.tbNumberSpravki.Text
+                        d.tbD_PRED.Text = "02.04.2024"
+                        d.cmbDIRECTION.SelectedIndex = d.cmbDIRECTION.FindString("1")
+                        d.tbN_UVED.Text = "15"
+                        d.tbD_UVED.Text = "01.04.2024"
+                        d.tbD_SPR.Text = "01.04.2024"
+                        d.cmbKODOP.SelectedIndex = d.cmbKODOP.FindStringExact("10100")
+                        d.cmbVALP.Text = "840"
+                        d.tbSUMP.Text = "250"
+                        d.cmbVALK.Text = "840"
+                        d.tbSUMK.Text = "250"
+                        d.tbN_DOG.Text = "К-7"
+                        d.tbD_DOG.Text = "10.01.2024"
+                        d.cmbPR_PRED_DOC.SelectedIndex = 4
+                        d.cmdAdd.PerformClick()
+                    End Sub)
+                frm.Add("2")
+                Assert.True(answers.Texts.Count = 1, String.Join(" | ", answers.Texts))
+                Assert.True(answers.Texts.Count = 1, String.Join(" | ", answers.Texts))
+                Assert.Contains("Справка добавлена.", answers.Texts(0))
+            End Using
+            Dim row = jobs.Rows("SPR_VAL_OPR_SELECT_VO", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single()
+            Assert.Equal(number, CStr(row("SPR_ID")))
+            Assert.Equal("2", CStr(row("PRIZ_138")))
+            Assert.Equal("10100", CStr(row("KODOP")))
+            Assert.Equal(250D, CDec(row("SUMP")))
+            Assert.Equal(New Date(2024, 4, 1), CDate(row("D_SPR")))
+        End Using
+    End Sub
+
+    ''' <summary>An operation of certificate 7 (form 181-И), as FrmSPR_VAL_OPRD_181I saves it.</summary>
+    Private Shared Function Operation(jobs As DocumentJobs) As Integer
+        Return jobs.Insert("SPR_VAL_OPR_INSERT", "@VO_ID", "@RESIDENT_ID", jobs.ResidentID, "@SPR_ID", 7, "@PRIZ_138", "2", "@NPP", 1,
+                           "@D_PRED", New Date(2024, 4, 2), "@N_UVED", "15", "@D_UVED", New Date(2024, 4, 1), "@D_SPR", New Date(2024, 4, 1),
+                           "@DIRECTION", "1", "@KODOP", "10100", "@VALP", "840", "@SUMP", 10D, "@VALK", "840", "@SUMK", 10D,
+                           "@N_DOG", "К-7", "@D_DOG", New Date(2024, 1, 10), "@PR_PRED_DOC", 4)
+    End Function
+
+    ''' <summary>The operation's fields as the user types them in the card (181-И).</summary>
+    Private Shared Sub EnterOperation(d As FrmSPR_VAL_OPRD_181I, nUved As String, sum As String)
+        d.cmbDIRECTION.SelectedIndex = d.cmbDIRECTION.FindString("1")
+        d.tbN_UVED.Text = nUved
+        d.tbD_UVED.Text = "01.04.2024"
+        d.tbD_SPR.Text = "01.04.2024"
+        d.cmbKODOP.SelectedIndex = d.cmbKODOP.FindStringExact("10100")
+        d.cmbVALP.Text = "840"
+        d.tbSUMP.Text = sum
+        d.cmbVALK.Text = "840"
+        d.tbSUMK.Text = sum
+        d.tbN_DOG.Text = "К-7"
+        d.tbD_DOG.Text = "10.01.2024"
+        d.cmbPR_PRED_DOC.SelectedIndex = 4
+    End Sub
+
+    <Fact>
+    Public Sub AddOperationToTheCurrentCertificate_NumbersItNext() ' 8.4
+        Using jobs As New DocumentJobs(db)
+            OperationCodes(jobs)
+            Dim first = Operation(jobs)
+            Dim frm = jobs.Open(Of FrmMDI_SVO)(MDI.MDIForm.SVO)
+            Dim npp As String = Nothing
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmSPR_VAL_OPRD_181I)(
+                    Sub(d)
+                        npp = d.tbNPP.Text
+                        EnterOperation(d, "16", "30")
+                        d.cmdAdd.PerformClick()
+                    End Sub)
+                frm.AddVO()
+                Assert.True(answers.Texts.Count = 1, String.Join(" | ", answers.Texts))
+                Assert.Contains("Валютная операция добавлена.", answers.Texts(0))
+            End Using
+            Assert.Equal("2", npp)
+            Dim added = jobs.Rows("SPR_VAL_OPR_SELECT_VO", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single(Function(r) CInt(r("VO_ID")) <> first)
+            Assert.Equal(7, CInt(added("SPR_ID")))
+            Assert.Equal(2, CInt(added("NPP")))
+            Assert.Equal("16", CStr(added("N_UVED")))
+            Assert.Equal(30D, CDec(added("SUMP")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EditOperation_SavesTheChangedCard() ' 8.5
+        Using jobs As New DocumentJobs(db)
+            OperationCodes(jobs)
+            Dim a = Operation(jobs)
+            Dim frm = jobs.Open(Of FrmMDI_VO)(MDI.MDIForm.VO)
+            Dim shown As String = Nothing
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmSPR_VAL_OPRD_181I)(
+                    Sub(d)
+                        shown = d.tbN_UVED.Text & " " & d.cmbKODOP.Text & " " & d.tbSUMP.Text
+                        d.tbSUMP.Text = "12"
+                        d.tbSUMK.Text = "12"
+                        d.cmdAdd.PerformClick()
+                    End Sub)
+                frm.Edit()
+                Assert.True(answers.Texts.Count = 1, String.Join(" | ", answers.Texts))
+            End Using
+            Assert.Equal("15 10100 10", shown)
+            Dim row = jobs.Rows("SPR_VAL_OPR_SELECT_BY_ID", "@VO_ID", a).Rows(0)
+            Assert.Equal(12D, CDec(row("SUMP")))
+            Assert.Equal(12D, CDec(row("SUMK")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub OperationToPayment_OpensThePaymentCardFilledFromTheOperation() ' 8.8
+        Using jobs As New DocumentJobs(db)
+            OperationCodes(jobs)
+            jobs.Insert("VID_USLUG_INSERT", "@RC", "@KOD", "1", "@NAME_USLUG", "Услуги")
+            jobs.Insert("VID_DIRECTION_INSERT", "@RC", "@KOD", "1", "@NAME", "ввоз")
+            Operation(jobs)
+            Dim frm = jobs.Open(Of FrmMDI_VO)(MDI.MDIForm.VO)
+            Dim shown As String = Nothing, sum As Decimal
+            Using answers = New ModalAnswers()
+                answers.Answer(Of FrmOplataD)(
+                    Sub(d)
+                        shown = String.Join(" ", d.cmbKODOP.Text, d.cmbVALP.Text, d.cmbDIRECTION.Text)
+                        sum = CDec(d.tbSUMP.Text)
+                    End Sub)
+                frm.ToOplata()
+                Assert.False(answers.Texts.Any(Function(t) t.Contains("Ошибка")), String.Join(" | ", answers.Texts))
+            End Using
+            Assert.Equal("10100 840 1-зачисление", shown)
+            Assert.Equal(10D, sum)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub OperationCodeTuner_FromTheOperationCard_SavesTheCodesOfferedUnderContracts() ' FrmTunerVIDOP (FrmSPR_VAL_OPRD.5.vb:417)
+        Using jobs As New DocumentJobs(db)
+            OperationCodes(jobs)
+            jobs.Insert("PS_INSERT", "@PS_ID", "@RESIDENT_ID", jobs.ResidentID, "@N_PS", "24020001/1481/0000/1/1", "@KVALK", "840")
+            Dim frm = jobs.Open(Of FrmMDI_VO)(MDI.MDIForm.VO)
+            Dim title As String = Nothing, offered As New List(Of String)
+            Using answers As New ModalAnswers()
+                answers.Answer(Of FrmSPR_VAL_OPRD)(
+                    Sub(d)
+                        d.cmbPS.SelectedIndex = d.cmbPS.FindStringExact("24020001/1481/0000/1/1")
+                        d.btnTuningKODOP.PerformClick()
+                    End Sub)
+                answers.Answer(Of FrmTunerVIDOP)(
+                    Sub(t)
+                        title = t.lblTitle.Text
+                        offered.AddRange(t.ChkListKODOP.CheckedItems.Cast(Of String))
+                        For i = 0 To t.ChkListKODOP.Items.Count - 1
+                            If CStr(t.ChkListKODOP.Items(i)).StartsWith("10100") Then t.ChkListKODOP.SetItemChecked(i, False)
+                            If CStr(t.ChkListKODOP.Items(i)).StartsWith("10200") Then t.ChkListKODOP.SetItemChecked(i, True)
+                        Next
+                        t.btnSave.PerformClick()
+                    End Sub)
+                frm.Add("0")
+                Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("Ошибка"))
+            End Using
+            Assert.Equal("Коды видов валютных операций, используемые в платежах по УК (контракты)", title)
+            Assert.Contains("10100 - Аванс", offered)
+            Assert.DoesNotContain("10200 - Оплата", offered)
+            Dim codes = jobs.Rows("VIDOP_SELECT", "@TYPE", 0).Rows.Cast(Of DataRow)
+            Assert.All(codes.Where(Function(r) CStr(r("KOD")) = "10100"), Sub(r) Assert.Equal(0, CInt(r("KODOP_FOR_KONTRAKT"))))
+            Assert.All(codes.Where(Function(r) CStr(r("KOD")) = "10200"), Sub(r) Assert.Equal(1, CInt(r("KODOP_FOR_KONTRAKT"))))
+        End Using
+    End Sub
+
+End Class
