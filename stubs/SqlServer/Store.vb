@@ -88,8 +88,9 @@ Public Class SqlStore
             Dim sv = Split(name)
             Dim tableName = If(info.Table <> "", info.Table, sv.Item1)
             Dim verb = sv.Item2
-            ' A name without a verb whose line names a table (the schema queries) reads that table.
-            If verb = "" AndAlso info.Table <> "" Then verb = "SELECT"
+            ' A name without a verb whose line names a table (the schema queries) reads that table; naming its key
+            ' too, it updates the key's row (PS_D_REC_SEND_FTS).
+            If verb = "" AndAlso info.Table <> "" Then verb = If(info.Key <> "", "UPDATE", "SELECT")
             Dim passed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
             For Each a In args
                 If Not a.Name.StartsWith("#") Then passed(a.Name) = a.Value
@@ -111,7 +112,7 @@ Public Class SqlStore
                     Dim rs As New ResultSet()
                     rs.Columns.AddRange(cols)
                     For Each r In rows
-                        rs.Rows.Add(cols.Select(Function(c) If(r.ContainsKey(c), Cell(r, c), Answer(c, Nothing, Nothing, Nothing, NoArgs))).ToArray())
+                        rs.Rows.Add(cols.Select(Function(c) If(r.ContainsKey(c), Cell(r, c), Computed(c, r))).ToArray())
                     Next
                     res.Sets.Add(rs)
                     current = rows.FirstOrDefault()
@@ -187,9 +188,22 @@ Public Class SqlStore
 
     Private Shared ReadOnly NoArgs As New Dictionary(Of String, Object)
 
+    ''' <summary>A column the selecting procedures compute, not stored: the days left to D_END (KOL_DAY, 0 without
+    ''' one) and the user's mark PR_SELECT (0, none made); any other is NULL.</summary>
+    Private Shared Function Computed(column As String, r As Dictionary(Of String, Object)) As Object
+        Select Case column.ToUpperInvariant()
+            Case "KOL_DAY"
+                Dim d = Cell(r, "D_END")
+                Return If(TypeOf d Is Date, CInt((DirectCast(d, Date).Date - Today).TotalDays), 0)
+            Case "PR_SELECT"
+                Return 0
+        End Select
+        Return Answer(column, Nothing, Nothing, Nothing, NoArgs)
+    End Function
+
     Private Shared Function IsMessage(name As String) As Boolean
         Dim n = name.ToUpperInvariant()
-        Return n.Contains("ERR") OrElse n.Contains("MSG") OrElse n.Contains("MESSAGE")
+        Return n.Contains("ERR") OrElse n = "MSG" OrElse n.EndsWith("_MSG") OrElse n.Contains("MESSAGE")
     End Function
 
     Private Shared Function IsStatus(name As String) As Boolean

@@ -426,6 +426,13 @@ Namespace BCCAS.Data
                         e.FormattingApplied = True
                     End If
                 End If
+                ' An image column bound to a flag (PR_CLOSE '*', D_LOAD, a bit) shows its image while the flag is set.
+                Dim imageColumn As GridViewImageColumn = TryCast(Columns(e.ColumnIndex), GridViewImageColumn)
+                If imageColumn IsNot Nothing AndAlso Not TypeOf e.Value Is Image Then
+                    Dim isSet As Boolean = e.Value IsNot Nothing AndAlso Not IsDBNull(e.Value) AndAlso e.Value.ToString().Trim() <> "" AndAlso Not e.Value.Equals(False)
+                    e.Value = If(isSet, imageColumn.Image, Nothing)
+                    e.FormattingApplied = True
+                End If
                 If GetRowColor IsNot Nothing Then
                     Dim color As Color = GetRowColor(e.RowIndex)
                     If Not color.IsEmpty Then e.CellStyle.BackColor = color

@@ -1,0 +1,127 @@
+' Group 12 of notes/jobs.md, the jobs Jobs12_ToDoTests.vb leaves: the informer, the 173-ФЗ warning and the
+' prolongation control, through the main window's own menu handlers and the forms they open.
+
+<Collection("Database")>
+Public Class Jobs12_MoreTests
+    Private ReadOnly db As DatabaseFixture
+
+    Public Sub New(db As DatabaseFixture)
+        Me.db = db
+    End Sub
+
+    Private Shared Function ShownReport() As CrystalDecisions.Windows.Forms.CrystalReportViewer
+        Return CType(GetType(FrmReportViewer).GetField("Viewer", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), CrystalDecisions.Windows.Forms.CrystalReportViewer)
+    End Function
+
+    Private Shared Function ReportRows() As IEnumerable(Of DataRow)
+        Dim data = CType(GetType(CrystalDecisions.CrystalReports.Engine.ReportDocument).GetProperty("Tables", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(ShownReport().ReportSource), IList(Of DataTable))
+        Return data.Single().Rows.Cast(Of DataRow)()
+    End Function
+
+    Private Shared Sub CloseViewers()
+        For Each f In Application.OpenForms.OfType(Of FrmReportViewer)().ToList()
+            f.Dispose()
+        Next
+    End Sub
+
+    Private Shared Sub PickResident(combo As ComboBox, name As String)
+        combo.SelectedIndex = combo.Items.Cast(Of Object)().ToList().FindIndex(Function(x) x.ToString().Contains(name))
+    End Sub
+
+    Private Function NewClientWithUk(name As String, nPS As String) As Integer()
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@TYPE", "U")
+        Dim uk = Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", nPS, "@D_PS", New Date(2026, 2, 1),
+                        "@NAMER", name, "@N_KONTR", "К-" & nPS.Substring(0, 8), "@D_END", New Date(2026, 12, 31))
+        Return {client, uk}
+    End Function
+
+    ' 12.1 Информер валютного контроля: a message of the analysis is listed under its kind; «Не отображать
+    ' информационное сообщение» hides it (its status is saved and the list shows only shown messages).
+    <Fact>
+    Public Sub Informer_ListsAMessageAndHidesIt()
+        Dim description = "Истекла дата " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim id = 9000 + New Random().Next(999)
+        Rows(db.ConnectionString(), "VK_INFORMER_INSERT", "@INF_ID", id, "@MSG_TYPE", 2, "@MSG_TYPE_NAME", "Предупреждение",
+             "@DESCRIPTION", description, "@DOC_TYPE", "PS", "@DOC_TYPE_NAME", "УК", "@NAMER", "ООО «Информер»", "@STATUS", False)
+        Dim listed = -1, left = -1
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmVK_INFORMER)(
+                Sub(f)
+                    Dim row = f.gridVK_INFORM_MAIN.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("MAIN_DESCRIPTION").Value) = description)
+                    f.gridVK_INFORM_MAIN.CurrentCell = row.Cells("MAIN_DESCRIPTION")
+                    listed = f.gridVK_INFORM.Rows.Count
+                    f.gridVK_INFORM.CurrentCell = f.gridVK_INFORM.Rows(0).Cells("NAMER")
+                    Run(f, "MnuSetStatus_Click")
+                    left = f.gridVK_INFORM.Rows.Cast(Of DataGridViewRow).Count(Function(r) CStr(r.Cells("DESCRIPTION").Value) = description)
+                End Sub)
+                Run(main, "mnuInfOpen_Click")
+                Assert.True(answers.Texts.Count = 0, String.Join(" | ", answers.Texts))
+            End Using
+        Finally
+            CloseMainWindow()
+        End Try
+        Assert.Equal(1, listed)
+        Assert.Equal(0, left)
+        Dim saved = Rows(db.ConnectionString(), "VK_INFORMER_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CInt(r("INF_ID")) = id)
+        Assert.True(CBool(saved("STATUS")))
+    End Sub
+
+    ' 12.2 Предупреждение нарушений → 173-ФЗ ст. 19 ч. 1: «Печать» lists the chosen client's UK and hands the warning
+    ' report of item 1 with those rows to the viewer.
+    <Fact>
+    Public Sub Warning173_ShowsTheClientsUkInTheReport()
+        Dim name = "ООО «Ожидание " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
+        NewClientWithUk(name, "12020001/1481/0000/2/1")
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmWARN_173_19_1)(
+                Sub(f)
+                    PickResident(f.cmbResidents, name)
+                    f.chk173_1_1.Checked = True
+                    f.chk173_1_2.Checked = False
+                    f.chk173_1_3_OSN.Checked = False
+                    f.chk173_1_3_PROC.Checked = False
+                    f.btnFilter.PerformClick()
+                    f.btnPrint.PerformClick()
+                End Sub)
+                Run(main, "mnuWarn_173_19_1_Click")
+            End Using
+            Assert.IsType(Of WARN_173_19_1_1)(ShownReport().ReportSource)
+            Assert.Contains(ReportRows(), Function(r) CStr(r("N_PS")) = "12020001/1481/0000/2/1")
+        Finally
+            CloseViewers()
+            CloseMainWindow()
+        End Try
+    End Sub
+
+    ' 12.9 Контроль продления даты завершения у УК с автопролонгацией: the chosen UK are saved as the report's
+    ' selection and the prolongation report is shown.
+    <Fact>
+    Public Sub Prolongation_SavesTheChosenUkAndShowsTheReport()
+        Dim name = "ООО «Пролонгация " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
+        Dim ids = NewClientWithUk(name, "12090001/1481/0000/2/1")
+        Dim main = MainWindow()
+        Try
+            Dim answers = New ModalAnswers()
+            Using answers
+                answers.Answer(Of FrmOTCHET_PROLONG)(
+                Sub(f)
+                    PickResident(f.cmbResidents, name)
+                    f.BtnFilter.PerformClick()
+                    f.gridPS.ChooseRow(f.gridPS.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PS_ID").Value) = ids(1)).Index, True)
+                    f.RadioBtnView.Checked = True
+                    f.btnPrint.PerformClick()
+                End Sub)
+                Run(main, "mnuListUKToProlong_Click")
+                Assert.True(answers.Texts.Count = 0, String.Join(" | ", answers.Texts))
+            End Using
+            Assert.IsType(Of UK_PROLONG)(ShownReport().ReportSource)
+        Finally
+            CloseViewers()
+            CloseMainWindow()
+        End Try
+        Dim saved = Rows(db.ConnectionString(), "TUNER_REPORTS_SELECT", "@UID", BCCAS.Current.User.UID, "@REPORT_NAME", "FRMOTCHET_PROLONG")
+        Assert.Contains(saved.Rows.Cast(Of DataRow)(), Function(r) CInt(r("PS_ID")) = ids(1) AndAlso CInt(r("RESIDENT_ID")) = ids(0))
+    End Sub
+End Class
