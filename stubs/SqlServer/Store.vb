@@ -137,8 +137,9 @@ Public Class SqlStore
                     For Each r In rows
                         Select Case verb
                             Case "UPDATE", "SET"
+                                ' @UID names who makes the change, not a value of the row.
                                 For Each kv In passed
-                                    If Not IsStatus(kv.Key) Then r(kv.Key) = kv.Value : AddColumn(t, kv.Key)
+                                    If Not IsStatus(kv.Key) AndAlso Not kv.Key.Equals("UID", StringComparison.OrdinalIgnoreCase) Then r(kv.Key) = kv.Value : AddColumn(t, kv.Key)
                                 Next
                             Case "DELETE"
                                 t.Rows.Remove(r)
