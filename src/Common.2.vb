@@ -11,6 +11,9 @@ Partial Module Common
 	''' read and every later one keep the values they held before the call.
 	''' </summary>
 	Public Function ReadBCCASSET() As Integer
+		' The decimal and digit-grouping symbols of the user's regional settings, which the sum fields are formatted with.
+		strDecimalSymbol = Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator
+		strDigitGroupingSymbol = Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberGroupSeparator
 		' A 16 from ReadTunerPath is passed straight back and no key in this file is read, so
 		' every global set below keeps its earlier value.
 		If ReadTunerPath() = 16 Then ReadBCCASSET = 16 : Exit Function

@@ -82,6 +82,8 @@ Public Class SqlStore
             Dim res As New CallResult()
             If CallFunction(name, args, res) Then Return res
             If name = "DOCUMENTS_CLOSE_OPEN" Then Return CloseOpenDocuments(args)
+            Dim listed = Raspred(name, args)
+            If listed IsNot Nothing Then Return listed
             Dim info As ProcInfo = Nothing
             procs.TryGetValue(name, info)
             If info Is Nothing Then info = New ProcInfo With {.Table = ""}
@@ -190,9 +192,14 @@ Public Class SqlStore
     Private Shared ReadOnly NoArgs As New Dictionary(Of String, Object)
 
     ''' <summary>A column the selecting procedures compute, not stored: the days left to D_END (KOL_DAY, 0 without
-    ''' one) and the user's mark PR_SELECT (0, none made); any other is NULL.</summary>
-    Private Shared Function Computed(column As String, r As Dictionary(Of String, Object)) As Object
+    ''' one), the user's mark PR_SELECT (0, none made), the sum of a PD or payment distributed (SUMK_RASP) and left
+    ''' (SUMK_OSTATOK); any other is NULL.</summary>
+    Private Function Computed(column As String, r As Dictionary(Of String, Object)) As Object
         Select Case column.ToUpperInvariant()
+            Case "SUMK_RASP", "SUMK_RASP_PD"
+                Return Distributed(r)
+            Case "SUMK_OSTATOK"
+                Return Amount(Cell(r, "SUMK")) - Distributed(r)
             Case "KOL_DAY"
                 Dim d = Cell(r, "D_END")
                 Return If(TypeOf d Is Date, CInt((DirectCast(d, Date).Date - Today).TotalDays), 0)
@@ -265,6 +272,78 @@ Public Class SqlStore
         tables(name) = t
         Save()
     End Sub
+
+    ''' <summary>The distribution of PD over payments, kept as links (table RASPRED: RESIDENT_ID, OPL_ID, PD_ID, SUMK).
+    ''' OPLATA_SPR_CONFIRM_RASPRED adds a link, OPLATA_SPR_CONFIRM_CANCEL_RASPRED takes its sum off the links of the
+    ''' payment and PD, CANCEL_RASPRED drops the client's links (all, no client given); these answer Nothing (the status
+    ''' follows as usual). OPLATA_SELECT_(NOT)RASPRED list the payments distributed onto the PD (the client's payments
+    ''' with a remainder), SPR_CONFIRM_SELECT_(NOT)RASPRED the PD the payment went to (the client's PD with a remainder).</summary>
+    Private Function Raspred(name As String, args As List(Of SqlArg)) As CallResult
+        Dim passed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+        For Each a In args
+            passed(a.Name) = a.Value
+        Next
+        Dim links As Table = Nothing
+        If Not tables.TryGetValue("RASPRED", links) Then links = New Table()
+        Dim same = Function(r As Dictionary(Of String, Object), c As String) Not passed.ContainsKey(c) OrElse IsDBNull(passed(c)) OrElse Normal(Cell(r, c)) = Normal(passed(c))
+        Select Case name
+            Case "OPLATA_SPR_CONFIRM_RASPRED"
+                Dim link As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+                For Each c In {"RESIDENT_ID", "OPL_ID", "PD_ID", "SUMK"}
+                    link(c) = If(passed.ContainsKey(c), passed(c), DBNull.Value)
+                Next
+                AddRow("RASPRED", links, link)
+            Case "OPLATA_SPR_CONFIRM_CANCEL_RASPRED"
+                Dim left = Amount(If(passed.ContainsKey("SUMK"), passed("SUMK"), DBNull.Value))
+                For Each link In links.Rows.Where(Function(r) same(r, "OPL_ID") AndAlso same(r, "PD_ID")).ToList()
+                    Dim taken = Math.Min(left, Amount(link("SUMK")))
+                    link("SUMK") = Amount(link("SUMK")) - taken
+                    left -= taken
+                    If Amount(link("SUMK")) <= 0 Then links.Rows.Remove(link)
+                Next
+                Save()
+            Case "CANCEL_RASPRED"
+                links.Rows.RemoveAll(Function(r) same(r, "RESIDENT_ID"))
+                Save()
+            Case "OPLATA_SELECT_RASPRED", "OPLATA_SELECT_NOTRASPRED", "SPR_CONFIRM_SELECT_RASPRED", "SPR_CONFIRM_SELECT_NOTRASPRED"
+                Dim onPayments = name.StartsWith("OPLATA")
+                Dim own = If(onPayments, "OPL_ID", "PD_ID"), other = If(onPayments, "PD_ID", "OPL_ID")
+                Dim docs As Table = Nothing
+                If Not tables.TryGetValue(If(onPayments, "OPLATA", "SPR_CONFIRM"), docs) Then docs = New Table()
+                Dim here = Function(r As Dictionary(Of String, Object)) links.Rows.Where(Function(l) Normal(Cell(l, own)) = Normal(Cell(r, own)) AndAlso same(l, other)).Sum(Function(l) Amount(l("SUMK")))
+                Dim picked = If(name.Contains("NOTRASPRED"),
+                                docs.Rows.Where(Function(r) same(r, "RESIDENT_ID") AndAlso Amount(Cell(r, "SUMK")) - Distributed(r) > 0),
+                                docs.Rows.Where(Function(r) here(r) > 0))
+                Dim rs As New ResultSet()
+                rs.Columns.AddRange(procs(name).Sets(0))
+                For Each r In picked
+                    rs.Rows.Add(rs.Columns.Select(Function(c)
+                                                      If c.StartsWith("SUM_RASPR_THIS") Then Return CObj(here(r))
+                                                      If c = "SUM_RASPR_ALL" OrElse c = "SUM_RASPR" Then Return Distributed(r)
+                                                      If c = "SUM_OST" Then Return Amount(Cell(r, "SUMK")) - Distributed(r)
+                                                      If c.EndsWith("_DOG_ID") Then Return Cell(r, "DOG_ID")
+                                                      Return Cell(r, c)
+                                                  End Function).ToArray())
+                Next
+                Dim res As New CallResult()
+                res.Sets.Add(rs)
+                Return res
+        End Select
+        Return Nothing
+    End Function
+
+    ''' <summary>The sum distributed of a payment (a row with OPL_ID) or a PD.</summary>
+    Private Function Distributed(r As Dictionary(Of String, Object)) As Decimal
+        Dim links As Table = Nothing
+        If Not tables.TryGetValue("RASPRED", links) Then Return 0
+        Dim own = If(r.ContainsKey("OPL_ID"), "OPL_ID", "PD_ID")
+        Return links.Rows.Where(Function(l) Normal(Cell(l, own)) = Normal(Cell(r, own))).Sum(Function(l) Amount(l("SUMK")))
+    End Function
+
+    Private Shared Function Amount(v As Object) As Decimal
+        If v Is Nothing OrElse IsDBNull(v) Then Return 0
+        Return Decimal.Parse(TdsType.ToText(v), NumberStyles.Float, CultureInfo.InvariantCulture)
+    End Function
 
     ''' <summary>DOCUMENTS_CLOSE_OPEN: every document table flagged 1 (@DOGOVOR, @PS, @OPLATA, ...) gets PR_CLOSE
     ''' ('*' passed, else NULL) on the rows of the given client, of all clients when none is given.</summary>

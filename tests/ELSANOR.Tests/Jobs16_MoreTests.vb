@@ -48,4 +48,50 @@ Public Class Jobs16_MoreTests
             CloseMainWindow()
         End Try
     End Sub
+    ''' <summary>A client's export contract with a PD of 300 USD and a payment of 500 USD under it.</summary>
+    Private Function NewContractWithPdAndPayment(prefix As String, ByRef name As String) As Integer()
+        Dim client = NewClient(prefix)
+        Dim dog = Insert(db.ConnectionString(), "DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", client.Item1, "@DOG_NPP", 1, "@VID_KONTR", "1",
+                         "@N_KONTR", "И-" & client.Item1, "@D_KONTR", New Date(2026, 1, 10))
+        Dim pd = Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@PD_ID", "@RESIDENT_ID", client.Item1, "@DOG_ID", dog, "@DOG_NPP", 1,
+                        "@N_GTD", "10000000/010226/0000001", "@KODD", "01_3", "@D_DOC", New Date(2026, 2, 1), "@VALK", "840", "@SUMK", 300D)
+        Dim paid = Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client.Item1, "@DOG_ID", dog,
+                          "@D_REFER", New Date(2026, 1, 20), "@VALK", "840", "@SUMK", 500D)
+        name = client.Item2
+        Return {client.Item1, pd, paid}
+    End Function
+
+    ' 16.24 Distribution of a PD over payments: «Распределить» by hand puts 100 of the client's payment onto the PD;
+    ' the payment then stands among those distributed onto it, with that sum and its remainder.
+    <Fact>
+    Public Sub DistributePd_PutsPartOfAPaymentOnThePd()
+        Dim main = MainWindow()
+        Try
+            Dim name As String = Nothing
+            Dim ids = NewContractWithPdAndPayment("Распределение", name)
+            Dim distributed As DataGridViewRow = Nothing
+            Using answers = New ModalAnswers()
+                answers.Answer(Of FrmRaspSpr_Confirm)(
+                    Sub(f)
+                        f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(name)
+                        f.gridPD.CurrentCell = f.gridPD.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PD_ID").Value) = ids(1)).Cells("PD_ID")
+                        Run(f, "btnRasp_Click")
+                    End Sub)
+                answers.Answer(Of FrmRaspSPR_CONFIRMOplata)(
+                    Sub(f)
+                        f.gridHandN.CurrentCell = f.gridHandN.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("HN_OPL_ID").Value) = ids(2)).Cells("HN_OPL_ID")
+                        f.TxtSumRasp.Text = "100,00"
+                        Run(f, "btnHandRasp_Click")
+                        distributed = f.gridHand.Rows.Cast(Of DataGridViewRow).Single()
+                    End Sub)
+                Run(main, "mnuRaspredPD_Click")
+                Assert.Equal({"Распределение ПД на Платежи: Распределение выполнено успешно. OK"}, answers.Texts)
+            End Using
+            Assert.Equal(ids(2), CInt(distributed.Cells("H_OPL_ID").Value))
+            Assert.Equal(100D, CDec(distributed.Cells("H_SUM_RASPR_THIS_PD").Value))
+            Assert.Equal(400D, CDec(distributed.Cells("H_SUM_OST").Value))
+        Finally
+            CloseMainWindow()
+        End Try
+    End Sub
 End Class
