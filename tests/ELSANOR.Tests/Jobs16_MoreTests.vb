@@ -94,4 +94,31 @@ Public Class Jobs16_MoreTests
             CloseMainWindow()
         End Try
     End Sub
+    ' 16.26 Mass cancellation of the distribution for one client: that client's PD lose the payments distributed
+    ' onto them, another client's distribution stays.
+    <Fact>
+    Public Sub MassCancelDistribution_DropsTheClientsDistributionOnly()
+        Dim name As String = Nothing, otherName As String = Nothing
+        Dim ids = NewContractWithPdAndPayment("Отмена", name)
+        Dim others = NewContractWithPdAndPayment("Отмена", otherName)
+        For Each d In {ids, others}
+            Rows(db.ConnectionString(), "OPLATA_SPR_CONFIRM_RASPRED", "@RESIDENT_ID", d(0), "@OPL_ID", d(2), "@PD_ID", d(1), "@SUMK", 100D, "@RC", 0)
+        Next
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers()
+                answers.Answer(Of FrmCancelRaspredAll)(
+                    Sub(f)
+                        f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(name)
+                        Run(f, "btnRun_Click")
+                    End Sub)
+                Run(main, "mnuCancelRaspredAll_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Массовая отмена распределения ПД на Платежи завершена"))
+            End Using
+            Assert.Empty(Rows(db.ConnectionString(), "OPLATA_SELECT_RASPRED", "@RESIDENT_ID", ids(0), "@PD_ID", ids(1)).Rows)
+            Assert.Equal(others(2), CInt(Rows(db.ConnectionString(), "OPLATA_SELECT_RASPRED", "@RESIDENT_ID", others(0), "@PD_ID", others(1)).Rows.Cast(Of DataRow).Single()("OPL_ID")))
+        Finally
+            CloseMainWindow()
+        End Try
+    End Sub
 End Class
