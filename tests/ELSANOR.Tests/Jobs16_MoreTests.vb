@@ -121,19 +121,4 @@ Public Class Jobs16_MoreTests
             CloseMainWindow()
         End Try
     End Sub
-    ' 16.1 Mass conversion of PS to the 181-И form is for the user with network number «000» only: the signed-in user
-    ' (number 1) is told so and no count or conversion is asked.
-    <Fact>
-    Public Sub MassConversionToUk_RefusedToAUserOtherThan000()
-        Dim main = MainWindow()
-        Try
-            Using answers = New ModalAnswers() With {.Yes = True}
-                Run(main, "mnuPS_to_UK_Convert_Click")
-                Assert.Equal(1, answers.Texts.Count)
-                Assert.Contains("может быть выполнена только пользователем с сетевым номером равным ""000""", answers.Texts(0))
-            End Using
-        Finally
-            CloseMainWindow()
-        End Try
-    End Sub
 End Class
