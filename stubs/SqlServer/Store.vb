@@ -90,6 +90,9 @@ Public Class SqlStore
             Dim sv = Split(name)
             Dim tableName = If(info.Table <> "", info.Table, sv.Item1)
             Dim verb = sv.Item2
+            ' *_DEF_NPP (and *_DEF_NPP_BY_...): the next number among the rows of the entity before it.
+            Dim numberAt = name.IndexOf("_DEF_NPP", StringComparison.OrdinalIgnoreCase)
+            If numberAt > 0 Then tableName = name.Substring(0, numberAt) : verb = "DEF"
             ' A name without a verb whose line names a table (the schema queries) reads that table; naming its key
             ' too, it updates the key's row (PS_D_REC_SEND_FTS).
             If verb = "" AndAlso info.Table <> "" Then verb = If(info.Key <> "", "UPDATE", "SELECT")
@@ -134,6 +137,14 @@ Public Class SqlStore
                         current(key) = newKey
                     End If
                     AddRow(tableName, t, current)
+                Case "DEF"
+                    ' *_DEF_NPP: the next number (NPP) after the highest of the rows matching the passed client.
+                    Dim last = t.Rows.Where(Function(r) Matches(r, passed, t)).Select(Function(r) Normal(Cell(r, "NPP"))).
+                        Select(Function(v) If(Decimal.TryParse(v, NumberStyles.Float, CultureInfo.InvariantCulture, Nothing), Decimal.Parse(v, CultureInfo.InvariantCulture), 0D)).DefaultIfEmpty(0D).Max()
+                    Dim rs As New ResultSet()
+                    rs.Columns.Add("NPP")
+                    rs.Rows.Add(New Object() {CInt(Math.Floor(last)) + 1})
+                    res.Sets.Add(rs)
                 Case "UPDATE", "SET", "DELETE", "CLOSE", "AUTHORISE"
                     Dim rows = t.Rows.Where(Function(r) IsKeyRow(r, passed, key)).ToList()
                     For Each r In rows
@@ -157,7 +168,7 @@ Public Class SqlStore
             End Select
 
             ' Every other result set, and every set of the other verbs, is one row of the status answer.
-            Dim firstExtra = If(verb = "SELECT" OrElse verb = "SEL", 1, 0)
+            Dim firstExtra = If(verb = "SELECT" OrElse verb = "SEL" OrElse verb = "DEF", 1, 0)
             For s = firstExtra To info.Sets.Count - 1
                 Dim cols = If(info.Sets(s).Count > 0, info.Sets(s), New List(Of String) From {"RC"})
                 Dim rs As New ResultSet()
@@ -224,9 +235,11 @@ Public Class SqlStore
         Return DBNull.Value
     End Function
 
-    ''' <summary>A row matches when every passed parameter that is a column of the table has its value (NULL and '' match all).</summary>
+    ''' <summary>A row matches when every passed parameter that is a column of the table has its value (NULL and '' match
+    ''' all). @UID names the user who asks (one user signs in here), not a filter.</summary>
     Private Shared Function Matches(r As Dictionary(Of String, Object), passed As Dictionary(Of String, Object), t As Table) As Boolean
         For Each kv In passed
+            If kv.Key.Equals("UID", StringComparison.OrdinalIgnoreCase) Then Continue For
             If TypeOf kv.Value Is DBNull OrElse kv.Value Is Nothing OrElse TdsType.ToText(kv.Value) = "" Then Continue For
             If Not t.Columns.Contains(kv.Key, StringComparer.OrdinalIgnoreCase) Then Continue For
             If Normal(Cell(r, kv.Key)) <> Normal(kv.Value) Then Return False
