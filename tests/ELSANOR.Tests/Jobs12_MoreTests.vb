@@ -67,8 +67,8 @@ Public Class Jobs12_MoreTests
         Assert.True(CBool(saved("STATUS")))
     End Sub
 
-    ' 12.2 Предупреждение нарушений → 173-ФЗ ст. 19 ч. 1: «Печать» lists the chosen client's UK and hands the warning
-    ' report of item 1 with those rows to the viewer.
+    ' 12.2 Предупреждение нарушений → 173-ФЗ ст. 19 ч. 1: «Найти» lists the chosen client's UK and «Печать» hands the
+    ' warning report of item 1 with those rows to the viewer.
     <Fact>
     Public Sub Warning173_ShowsTheClientsUkInTheReport()
         Dim name = "ООО «Ожидание " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
