@@ -11,9 +11,6 @@ Partial Module Common
 	''' read and every later one keep the values they held before the call.
 	''' </summary>
 	Public Function ReadBCCASSET() As Integer
-		' The regional decimal and digit-grouping symbols the sum formatters read (FormatSumForXML3 and others).
-		strDecimalSymbol = Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator
-		strDigitGroupingSymbol = Globalization.NumberFormatInfo.CurrentInfo.NumberGroupSeparator
 		' A 16 from ReadTunerPath is passed straight back and no key in this file is read, so
 		' every global set below keeps its earlier value.
 		If ReadTunerPath() = 16 Then ReadBCCASSET = 16 : Exit Function
