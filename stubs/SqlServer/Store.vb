@@ -21,6 +21,8 @@ Public Class SqlStore
         Public Table As String
         Public Key As String
         Public Sets As New List(Of List(Of String))
+        ''' <summary>Result columns given as NAME=COLUMN: the column of the table the name answers.</summary>
+        Public Aliases As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
     End Class
 
     Private Class Table
@@ -45,12 +47,15 @@ Public Class SqlStore
             Dim p As New ProcInfo With {.Table = f(1), .Key = f(2)}
             If f.Length > 3 AndAlso f(3) <> "" Then
                 For Each part In f(3).Split("|"c)
-                    p.Sets.Add(part.Split(","c).Where(Function(x) x <> "").ToList())
+                    p.Sets.Add(part.Split(","c).Where(Function(x) x <> "").Select(Function(x) x.Split("="c)(0)).ToList())
+                    For Each spec In part.Split(","c).Where(Function(x) x.Contains("="))
+                        p.Aliases(spec.Split("="c)(0)) = spec.Split("="c)(1)
+                    Next
                 Next
             End If
             procs(f(0)) = p
             Dim ent = If(p.Table <> "", p.Table, Split(f(0)).Item1)
-            If p.Key <> "" AndAlso ent <> "" Then keys(ent) = p.Key
+            If p.Key <> "" AndAlso ent <> "" AndAlso Not keys.ContainsKey(ent) Then keys(ent) = p.Key
         Next
         If File.Exists(DataFile) Then
             tables = Load(File.ReadAllLines(DataFile, Encoding.UTF8))
@@ -84,27 +89,50 @@ Public Class SqlStore
             If name = "EXPORT_TO_SELNEZO" OrElse name.EndsWith("_CHECK_BEFORE_EXPORT_TO_SELNEZO") Then Return ExportToClient(name, args)
             If CallFunction(name, args, res) Then Return res
             If name = "DOCUMENTS_CLOSE_OPEN" Then Return CloseOpenDocuments(args)
+            If name.EndsWith("_SAVE_VALUE") Then Return SaveValue(name.Substring(0, name.Length - "_SAVE_VALUE".Length), args)
+            If name = "PS_SELECT_DOUBLE" Then Return DoubleContracts()
+            Dim listed = Raspred(name, args)
+            If listed IsNot Nothing Then Return listed
             Dim info As ProcInfo = Nothing
             procs.TryGetValue(name, info)
+            If name.EndsWith("_DEF_NUM_F", StringComparison.OrdinalIgnoreCase) AndAlso info IsNot Nothing AndAlso info.Sets.Count > 0 AndAlso
+               info.Sets(0).Contains("NUM_F") Then Return NextFileNumber(name.Substring(0, name.Length - "_DEF_NUM_F".Length), args)
+            If name = "VIDOP_UPDATE_PR" Then Return SetOperationCodeFlag(args)
+            If name = "SPR_CONFIRM_EXCLUDE_PD_FROM_SPR" Then Return ExcludeFromCertificate(args)
+            Dim def = name.IndexOf("_DEF_", StringComparison.Ordinal)
+            If def < 0 Then def = name.IndexOf("_SELECT_NEXT_", StringComparison.Ordinal)
+            If def > 0 AndAlso procs.ContainsKey(name) AndAlso procs(name).Sets.Count = 1 AndAlso procs(name).Sets(0).Count = 1 Then
+                Return NextNumber(name.Substring(0, def), procs(name).Sets(0)(0), args)
+            End If
             If info Is Nothing Then info = New ProcInfo With {.Table = ""}
             Dim sv = Split(name)
             Dim tableName = If(info.Table <> "", info.Table, sv.Item1)
+            ' Registered contracts (UK_*) are the rows of the deal passports' table PS under the forms of 181-И.
+            If tableName.Equals("UK", StringComparison.OrdinalIgnoreCase) Then tableName = "PS"
             Dim verb = sv.Item2
+            ' PS_UK_CONVERT brings a passport to the form of 181-И or back: its row takes the passed PRIZ_138.
+            If name = "PS_UK_CONVERT" Then tableName = "PS" : verb = "UPDATE"
             ' *_DEF_NPP (and *_DEF_NPP_BY_...): the next number among the rows of the entity before it.
             Dim numberAt = name.IndexOf("_DEF_NPP", StringComparison.OrdinalIgnoreCase)
             If numberAt > 0 Then tableName = name.Substring(0, numberAt) : verb = "DEF"
-            ' A name without a verb whose line names a table (the schema queries) reads that table.
-            If verb = "" AndAlso info.Table <> "" Then verb = "SELECT"
+            ' A name without a verb whose line names a table (the schema queries) reads that table; naming its key
+            ' too, it updates the key's row (PS_D_REC_SEND_FTS).
+            If verb = "" AndAlso info.Table <> "" Then verb = If(info.Key <> "", "UPDATE", "SELECT")
             Dim passed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
             For Each a In args
                 If Not a.Name.StartsWith("#") Then passed(a.Name) = a.Value
             Next
             Dim key As String = Nothing
             If tableName <> "" Then keys.TryGetValue(tableName, key)
+            ' A change whose line names its own key (a receipt finds its archive by file name) looks the row up by it.
+            If info.Key <> "" AndAlso verb <> "INSERT" Then key = info.Key
             Dim t As Table = Nothing
             If tableName <> "" AndAlso Not tables.TryGetValue(tableName, t) Then t = New Table()
             Dim current As Dictionary(Of String, Object) = Nothing
             Dim newKey As Object = Nothing
+            Dim selected As List(Of Dictionary(Of String, Object)) = Nothing
+            ' The report forms' bank lists: BANKS_SELECT_WITH_MARK answers every bank marked, ..._WITHOUT_MARK none.
+            Dim mark As Object = If(name.EndsWith("_WITHOUT_MARK"), CObj(False), If(name.EndsWith("_WITH_MARK"), CObj(True), Nothing))
 
             Select Case verb
                 Case "SELECT", "SEL"
@@ -116,10 +144,11 @@ Public Class SqlStore
                     Dim rs As New ResultSet()
                     rs.Columns.AddRange(cols)
                     For Each r In rows
-                        rs.Rows.Add(cols.Select(Function(c) If(r.ContainsKey(c), Cell(r, c), Answer(c, Nothing, Nothing, Nothing, NoArgs))).ToArray())
+                        rs.Rows.Add(cols.Select(Function(c) If(mark IsNot Nothing AndAlso c = "MARK", mark, If(r.ContainsKey(c), Cell(r, c), If(info.Aliases.ContainsKey(c), Cell(r, info.Aliases(c)), Computed(c, r))))).ToArray())
                     Next
                     res.Sets.Add(rs)
                     current = rows.FirstOrDefault()
+                    selected = rows
                 Case "INSERT"
                     current = New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
                     For Each kv In passed
@@ -149,8 +178,9 @@ Public Class SqlStore
                     For Each r In rows
                         Select Case verb
                             Case "UPDATE", "SET"
+                                ' @UID names who makes the change, not a value of the row.
                                 For Each kv In passed
-                                    If Not IsStatus(kv.Key) Then r(kv.Key) = kv.Value : AddColumn(t, kv.Key)
+                                    If Not IsStatus(kv.Key) AndAlso Not kv.Key.Equals("UID", StringComparison.OrdinalIgnoreCase) Then r(kv.Key) = kv.Value : AddColumn(t, kv.Key)
                                 Next
                             Case "DELETE"
                                 t.Rows.Remove(r)
@@ -190,7 +220,14 @@ Public Class SqlStore
                 Dim cols = If(info.Sets(s).Count > 0, info.Sets(s), New List(Of String) From {"RC"})
                 Dim rs As New ResultSet()
                 rs.Columns.AddRange(cols)
-                rs.Rows.Add(cols.Select(Function(c) Answer(c, key, newKey, current, passed)).ToArray())
+                If selected IsNot Nothing AndAlso info.Table <> "" Then
+                    ' A procedure whose line names its table answers each set from the same rows (linked sets, row by row).
+                    For Each r In selected
+                        rs.Rows.Add(cols.Select(Function(c) Cell(r, c)).ToArray())
+                    Next
+                Else
+                    rs.Rows.Add(cols.Select(Function(c) Answer(c, key, newKey, current, passed)).ToArray())
+                End If
                 res.Sets.Add(rs)
             Next
             If res.Sets.Count = 0 Then
@@ -219,9 +256,27 @@ Public Class SqlStore
 
     Private Shared ReadOnly NoArgs As New Dictionary(Of String, Object)
 
+    ''' <summary>A column the selecting procedures compute, not stored: the days left to D_END (KOL_DAY, 0 without
+    ''' one), the user's mark PR_SELECT (0, none made), the sum of a PD or payment distributed (SUMK_RASP) and left
+    ''' (SUMK_OSTATOK); any other is NULL.</summary>
+    Private Function Computed(column As String, r As Dictionary(Of String, Object)) As Object
+        Select Case column.ToUpperInvariant()
+            Case "SUMK_RASP", "SUMK_RASP_PD"
+                Return Distributed(r)
+            Case "SUMK_OSTATOK"
+                Return Amount(Cell(r, "SUMK")) - Distributed(r)
+            Case "KOL_DAY"
+                Dim d = Cell(r, "D_END")
+                Return If(TypeOf d Is Date, CInt((DirectCast(d, Date).Date - Today).TotalDays), 0)
+            Case "PR_SELECT"
+                Return 0
+        End Select
+        Return Answer(column, Nothing, Nothing, Nothing, NoArgs)
+    End Function
+
     Private Shared Function IsMessage(name As String) As Boolean
         Dim n = name.ToUpperInvariant()
-        Return n.Contains("ERR") OrElse n.Contains("MSG") OrElse n.Contains("MESSAGE")
+        Return n.Contains("ERR") OrElse n = "MSG" OrElse n.EndsWith("_MSG") OrElse n.Contains("MESSAGE")
     End Function
 
     Private Shared Function IsStatus(name As String) As Boolean
@@ -234,8 +289,8 @@ Public Class SqlStore
         Return DBNull.Value
     End Function
 
-    ''' <summary>A row matches when every passed parameter that is a column of the table has its value (NULL and '' match
-    ''' all). @UID names the user who asks (one user signs in here), not a filter.</summary>
+    ''' <summary>A row matches when every passed parameter that is a column of the table has its value (NULL, '' and an id
+    ''' of 0 match all; a list "*A*# *B*" any of its codes). @UID names the user who asks (one user signs in here), not a filter.</summary>
     Private Shared Function Matches(r As Dictionary(Of String, Object), passed As Dictionary(Of String, Object), t As Table) As Boolean
         For Each kv In passed
             If kv.Key.Equals("UID", StringComparison.OrdinalIgnoreCase) Then Continue For
@@ -243,6 +298,14 @@ Public Class SqlStore
             ' The net number 000 is the operator who sees every client's records.
             If kv.Key.Equals("NSET", StringComparison.OrdinalIgnoreCase) AndAlso TdsType.ToText(kv.Value).Trim() = "000" Then Continue For
             If Not t.Columns.Contains(kv.Key, StringComparer.OrdinalIgnoreCase) Then Continue For
+            ' An id of 0 is the report filters' «все» (keys start at 1): it matches all.
+            If kv.Key.EndsWith("_ID", StringComparison.OrdinalIgnoreCase) AndAlso Normal(kv.Value) = "0" Then Continue For
+            ' A list of codes as the selection forms pass it, "*A*# *B*": the row's value is one of them.
+            Dim text = TdsType.ToText(kv.Value).Trim()
+            If text.Length > 1 AndAlso text.StartsWith("*") AndAlso text.EndsWith("*") Then
+                If Not text.Split("#"c).Any(Function(c) Normal(c.Trim().Trim("*"c)) = Normal(Cell(r, kv.Key))) Then Return False
+                Continue For
+            End If
             If Normal(Cell(r, kv.Key)) <> Normal(kv.Value) Then Return False
         Next
         Return True
@@ -287,6 +350,97 @@ Public Class SqlStore
         Save()
     End Sub
 
+    ''' <summary>*_DEF_NUM_F: the next free number of the day's files (NUM_F), one above those of the table's rows of that DATE_F.</summary>
+    Private Function NextFileNumber(table As String, args As List(Of SqlArg)) As CallResult
+        Dim day = args.FirstOrDefault(Function(a) a.Name.Equals("DATE_F", StringComparison.OrdinalIgnoreCase))
+        Dim t As Table = Nothing
+        Dim max = 0
+        If tables.TryGetValue(table, t) Then
+            For Each r In t.Rows.Where(Function(x) day Is Nothing OrElse Normal(Cell(x, "DATE_F")) = Normal(day.Value))
+                Dim n As Integer
+                If Integer.TryParse(TdsType.ToText(Cell(r, "NUM_F")), n) Then max = Math.Max(max, n)
+            Next
+        End If
+        Dim res As New CallResult()
+        Dim rs As New ResultSet()
+        rs.Columns.Add("NUM_F")
+        rs.Rows.Add(New Object() {max + 1})
+        res.Sets.Add(rs)
+        Return res
+    End Function
+
+    ''' <summary>The distribution of PD over payments, kept as links (table RASPRED: RESIDENT_ID, OPL_ID, PD_ID, SUMK).
+    ''' OPLATA_SPR_CONFIRM_RASPRED adds a link, OPLATA_SPR_CONFIRM_CANCEL_RASPRED takes its sum off the links of the
+    ''' payment and PD, CANCEL_RASPRED drops the client's links (all, no client given); these answer Nothing (the status
+    ''' follows as usual). OPLATA_SELECT_(NOT)RASPRED list the payments distributed onto the PD (the client's payments
+    ''' with a remainder), SPR_CONFIRM_SELECT_(NOT)RASPRED the PD the payment went to (the client's PD with a remainder).</summary>
+    Private Function Raspred(name As String, args As List(Of SqlArg)) As CallResult
+        Dim passed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+        For Each a In args
+            passed(a.Name) = a.Value
+        Next
+        Dim links As Table = Nothing
+        If Not tables.TryGetValue("RASPRED", links) Then links = New Table()
+        Dim same = Function(r As Dictionary(Of String, Object), c As String) Not passed.ContainsKey(c) OrElse IsDBNull(passed(c)) OrElse Normal(Cell(r, c)) = Normal(passed(c))
+        Select Case name
+            Case "OPLATA_SPR_CONFIRM_RASPRED"
+                Dim link As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+                For Each c In {"RESIDENT_ID", "OPL_ID", "PD_ID", "SUMK"}
+                    link(c) = If(passed.ContainsKey(c), passed(c), DBNull.Value)
+                Next
+                AddRow("RASPRED", links, link)
+            Case "OPLATA_SPR_CONFIRM_CANCEL_RASPRED"
+                Dim left = Amount(If(passed.ContainsKey("SUMK"), passed("SUMK"), DBNull.Value))
+                For Each link In links.Rows.Where(Function(r) same(r, "OPL_ID") AndAlso same(r, "PD_ID")).ToList()
+                    Dim taken = Math.Min(left, Amount(link("SUMK")))
+                    link("SUMK") = Amount(link("SUMK")) - taken
+                    left -= taken
+                    If Amount(link("SUMK")) <= 0 Then links.Rows.Remove(link)
+                Next
+                Save()
+            Case "CANCEL_RASPRED"
+                links.Rows.RemoveAll(Function(r) same(r, "RESIDENT_ID"))
+                Save()
+            Case "OPLATA_SELECT_RASPRED", "OPLATA_SELECT_NOTRASPRED", "SPR_CONFIRM_SELECT_RASPRED", "SPR_CONFIRM_SELECT_NOTRASPRED"
+                Dim onPayments = name.StartsWith("OPLATA")
+                Dim own = If(onPayments, "OPL_ID", "PD_ID"), other = If(onPayments, "PD_ID", "OPL_ID")
+                Dim docs As Table = Nothing
+                If Not tables.TryGetValue(If(onPayments, "OPLATA", "SPR_CONFIRM"), docs) Then docs = New Table()
+                Dim here = Function(r As Dictionary(Of String, Object)) links.Rows.Where(Function(l) Normal(Cell(l, own)) = Normal(Cell(r, own)) AndAlso same(l, other)).Sum(Function(l) Amount(l("SUMK")))
+                Dim picked = If(name.Contains("NOTRASPRED"),
+                                docs.Rows.Where(Function(r) same(r, "RESIDENT_ID") AndAlso Amount(Cell(r, "SUMK")) - Distributed(r) > 0),
+                                docs.Rows.Where(Function(r) here(r) > 0))
+                Dim rs As New ResultSet()
+                rs.Columns.AddRange(procs(name).Sets(0))
+                For Each r In picked
+                    rs.Rows.Add(rs.Columns.Select(Function(c)
+                                                      If c.StartsWith("SUM_RASPR_THIS") Then Return CObj(here(r))
+                                                      If c = "SUM_RASPR_ALL" OrElse c = "SUM_RASPR" Then Return Distributed(r)
+                                                      If c = "SUM_OST" Then Return Amount(Cell(r, "SUMK")) - Distributed(r)
+                                                      If c.EndsWith("_DOG_ID") Then Return Cell(r, "DOG_ID")
+                                                      Return Cell(r, c)
+                                                  End Function).ToArray())
+                Next
+                Dim res As New CallResult()
+                res.Sets.Add(rs)
+                Return res
+        End Select
+        Return Nothing
+    End Function
+
+    ''' <summary>The sum distributed of a payment (a row with OPL_ID) or a PD.</summary>
+    Private Function Distributed(r As Dictionary(Of String, Object)) As Decimal
+        Dim links As Table = Nothing
+        If Not tables.TryGetValue("RASPRED", links) Then Return 0
+        Dim own = If(r.ContainsKey("OPL_ID"), "OPL_ID", "PD_ID")
+        Return links.Rows.Where(Function(l) Normal(Cell(l, own)) = Normal(Cell(r, own))).Sum(Function(l) Amount(l("SUMK")))
+    End Function
+
+    Private Shared Function Amount(v As Object) As Decimal
+        If v Is Nothing OrElse IsDBNull(v) Then Return 0
+        Return Decimal.Parse(TdsType.ToText(v), NumberStyles.Float, CultureInfo.InvariantCulture)
+    End Function
+
     ''' <summary>DOCUMENTS_CLOSE_OPEN: every document table flagged 1 (@DOGOVOR, @PS, @OPLATA, ...) gets PR_CLOSE
     ''' ('*' passed, else NULL) on the rows of the given client, of all clients when none is given.</summary>
     Private Function CloseOpenDocuments(args As List(Of SqlArg)) As CallResult
@@ -303,6 +457,38 @@ Public Class SqlStore
             AddColumn(t, "PR_CLOSE")
         Next
         Save()
+        Dim res As New CallResult()
+        Dim rs As New ResultSet()
+        rs.Columns.Add("RC")
+        rs.Rows.Add(New Object() {0})
+        res.Sets.Add(rs)
+        Return res
+    End Function
+
+    ''' <summary>*_SAVE_VALUE (the settings tables TUNER_0409XXX, TUNER_PS_BY_DATE): the row of the passed ids, UID and
+    ''' names gets the other passed values; without one, a row of all of them is added.</summary>
+    Private Function SaveValue(tableName As String, args As List(Of SqlArg)) As CallResult
+        Dim keysPassed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+        Dim values As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+        For Each a In args.Where(Function(x) Not x.Name.StartsWith("#") AndAlso Not IsStatus(x.Name))
+            Dim n = a.Name.ToUpperInvariant()
+            If n.EndsWith("_ID") OrElse n = "UID" OrElse n.EndsWith("NAME") Then keysPassed(a.Name) = a.Value Else values(a.Name) = a.Value
+        Next
+        Dim t As Table = Nothing
+        If Not tables.TryGetValue(tableName, t) Then t = New Table()
+        Dim row = t.Rows.FirstOrDefault(Function(r) keysPassed.All(Function(kv) Normal(Cell(r, kv.Key)) = Normal(kv.Value)))
+        If row Is Nothing Then
+            row = New Dictionary(Of String, Object)(keysPassed, StringComparer.OrdinalIgnoreCase)
+            For Each kv In values
+                row(kv.Key) = kv.Value
+            Next
+            AddRow(tableName, t, row)
+        Else
+            For Each kv In values
+                row(kv.Key) = kv.Value : AddColumn(t, kv.Key)
+            Next
+            Save()
+        End If
         Dim res As New CallResult()
         Dim rs As New ResultSet()
         rs.Columns.Add("RC")
@@ -372,6 +558,95 @@ Public Class SqlStore
                 rs.Rows.Add(rs.Columns.Select(Function(c) Cell(r, c)).ToArray())
             Next
             res.Sets.Add(rs)
+        Next
+        Return res
+    End Function
+
+    ''' <summary>PS_SELECT_DOUBLE: the registered contracts (no D_CLOSE) whose number another registered contract has too.</summary>
+    Private Function DoubleContracts() As CallResult
+        Dim t As Table = Nothing
+        If Not tables.TryGetValue("PS", t) Then t = New Table()
+        Dim registered = t.Rows.Where(Function(r) TypeOf Cell(r, "D_CLOSE") Is DBNull).ToList()
+        Dim rs As New ResultSet()
+        rs.Columns.AddRange(t.Columns)
+        For Each r In registered.Where(Function(x) registered.Where(Function(y) Normal(Cell(y, "N_PS")) = Normal(Cell(x, "N_PS"))).Count() > 1)
+            rs.Rows.Add(t.Columns.Select(Function(c) Cell(r, c)).ToArray())
+        Next
+        If rs.Columns.Count = 0 Then rs.Columns.Add("N_PS")
+        Dim res As New CallResult()
+        res.Sets.Add(rs)
+        Return res
+    End Function
+
+    ''' <summary>VIDOP_UPDATE_PR: the code @KOD of the operation codes gets @PR in its flag column named by @PR_NAME
+    ''' (the list of codes a form offers, FrmTunerVIDOP).</summary>
+    Private Function SetOperationCodeFlag(args As List(Of SqlArg)) As CallResult
+        Dim passed = args.ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim t As Table = Nothing
+        If tables.TryGetValue("VIDOP", t) Then
+            Dim column = TdsType.ToText(passed("PR_NAME")).Trim()
+            For Each r In t.Rows.Where(Function(x) Normal(Cell(x, "KOD")) = Normal(passed("KOD")))
+                r(column) = passed("PR")
+            Next
+            AddColumn(t, column)
+            Save()
+        End If
+        Dim res As New CallResult()
+        Dim rs As New ResultSet()
+        rs.Columns.Add("RC")
+        rs.Rows.Add(New Object() {0})
+        res.Sets.Add(rs)
+        Return res
+    End Function
+
+    ''' <summary>SPR_CONFIRM_EXCLUDE_PD_FROM_SPR: the document @PD_ID leaves its certificate (SPR_ID and NPP cleared);
+    ''' returns 15 when there is no such document, 20 when it is in no certificate.</summary>
+    Private Function ExcludeFromCertificate(args As List(Of SqlArg)) As CallResult
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim t As Table = Nothing
+        Dim rc = 15
+        If tables.TryGetValue("SPR_CONFIRM", t) Then
+            For Each r In t.Rows.Where(Function(x) Normal(Cell(x, "PD_ID")) = Normal(passed("PD_ID")))
+                rc = If(TypeOf Cell(r, "SPR_ID") Is DBNull, 20, 0)
+                r("SPR_ID") = DBNull.Value
+                r("NPP") = DBNull.Value
+            Next
+            Save()
+        End If
+        Dim res As New CallResult()
+        res.Status = rc
+        Dim rs As New ResultSet()
+        rs.Columns.Add("RC")
+        rs.Rows.Add(New Object() {rc})
+        res.Sets.Add(rs)
+        Return res
+    End Function
+
+    ''' <summary>A *_DEF_* or *_SELECT_NEXT_* procedure of one answer column (SPR_VAL_OPR_DEF_SPR_ID, OPLATA_DEF_NPP,
+    ''' SPR_CONFIRM_SELECT_NEXT_SPR_ID, ...): the next free number of that column among the rows of its table that match
+    ''' the passed parameters, as its answer and its OUTPUT parameter.</summary>
+    Private Function NextNumber(tableName As String, column As String, args As List(Of SqlArg)) As CallResult
+        Dim passed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+        For Each a In args
+            If Not a.Name.StartsWith("#") Then passed(a.Name) = a.Value
+        Next
+        passed.Remove(column)
+        Dim max = 0L
+        Dim t As Table = Nothing
+        If tables.TryGetValue(tableName, t) Then
+            For Each r In t.Rows.Where(Function(x) Matches(x, passed, t))
+                Dim v = Cell(r, column)
+                Dim n As Long
+                If Not TypeOf v Is DBNull AndAlso Long.TryParse(TdsType.ToText(v), n) Then max = Math.Max(max, n)
+            Next
+        End If
+        Dim res As New CallResult()
+        Dim rs As New ResultSet()
+        rs.Columns.Add(column)
+        rs.Rows.Add(New Object() {CInt(max + 1)})
+        res.Sets.Add(rs)
+        For Each a In args.Where(Function(x) x.IsOutput)
+            res.Outputs(a.Name) = CInt(max + 1)
         Next
         Return res
     End Function

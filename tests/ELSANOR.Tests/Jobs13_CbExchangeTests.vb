@@ -1,0 +1,389 @@
+' Group 13 of notes/jobs.md: exchange with the Bank of Russia (4512-У, 6406-У, 4498-У, 788-П), through the main
+' window's menu handlers and the forms they open. The four 4512-У kinds (ЭСВТ, ЭСКР, ЭКВТ, ЭККР) and the two 788-П
+' exchanges repeat one path each (build messages, build archive, journal, receive replies): one kind is tested
+' per path.
+Imports System.IO
+Imports System.Reflection
+
+<Collection("Database")>
+Public Class Jobs13_CbExchangeTests
+    Private ReadOnly db As DatabaseFixture
+
+    Public Sub New(db As DatabaseFixture)
+        Me.db = db
+    End Sub
+
+    ''' <summary>A private field of a form (its data sets), or a private control.</summary>
+    Private Shared Function Field(Of T)(target As Object, name As String) As T
+        Dim f = target.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance)
+        If f IsNot Nothing Then Return CType(f.GetValue(target), T)
+        Return CType(target.GetType().GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(target), T)
+    End Function
+
+    Private Shared Function NewFolder() As String
+        Dim folder = Path.Combine(Path.GetTempPath(), "cb13_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Return folder
+    End Function
+
+    ''' <summary>A client with one registered contract (УК) whose number is new.</summary>
+    Private Function ClientWithUk(ByRef nPs As String, ByRef psID As Integer) As Integer
+        Dim name = "ООО «ЦБ " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@INN", "7701000013", "@TYPE", "U")
+        nPs = (New Random().Next(10000000, 99999999)).ToString() & "/1000/0000/1/1"
+        psID = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", nPs, "@NAMER", name,
+                      "@D_PS", New Date(2024, 2, 1), "@PRIZ_138", "2", "@IS_CONTRACT", 1)
+        ' Its non-resident partner, and the contract's registration with this bank (its first transfer row).
+        Insert(db.ConnectionString(), "IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", client, "@NAMEP", "Partner GmbH", "@KODS", "276", "@NAMES", "ГЕРМАНИЯ")
+        Insert(db.ConnectionString(), "PS_PEREVOD_INSERT", "@PEREVOD_ID", "@RESIDENT_ID", client, "@PS_ID", psID, "@REGNB", "1000/0000",
+               "@D_OFORM_PEREVOD", New Date(2024, 2, 1))
+        Return client
+    End Function
+
+    ' 13.1 4512-У → ЭСВТ → Формирование электронных сообщений по УК: the client's UK is listed, chosen, and its ЭСВТ
+    ' is written to the folder with a protocol. (13.5 ЭСКР, 13.9 ЭКВТ, 13.13 ЭККР take the same path.)
+    <Fact>
+    Public Sub Esvt_BuildsTheMessageOfTheChosenUk()
+        Dim nPs As String = Nothing, psID As Integer
+        Dim client = ClientWithUk(nPs, psID)
+        Dim folder = NewFolder(), protocols = NewFolder()
+        Dim listed As New List(Of String)
+        Dim main = MainWindow()
+        Dim keptProtocols = Common.gPathProtokol
+        Common.gPathProtokol = protocols
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm4512U_ESVT)(
+                Sub(f)
+                    Dim residents = Field(Of DataSet)(f, "DS_Residents").Tables(0).Rows.Cast(Of DataRow).ToList()
+                    f.cmbResidents.SelectedIndex = residents.FindIndex(Function(r) CInt(r("RESIDENT_ID")) = client) + 1
+                    f.TbFilePath.Text = folder
+                    f.btnSelect.PerformClick()
+                    Dim list = Field(Of DataSet)(f, "DSXml").Tables(0)
+                    listed.AddRange(list.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("N_PS"))))
+                    f.btnSelectAll.PerformClick()
+                    f.btnMakeXML.PerformClick()
+                End Sub)
+                Run(main, "mnuESVT_Make_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Сформированы электронные сообщения ( ЭСВТ )"))
+                Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("УК с одинаковыми номерами"))
+            End Using
+            Assert.Equal({nPs}, listed)
+            Dim xml = File.ReadAllText(Path.Combine(folder, VK.MakeXMlFileName_138(nPs)), Text.Encoding.GetEncoding(1251))
+            Assert.Contains("<Pasport>" & nPs & "</Pasport>", xml)
+            Assert.Contains(nPs, File.ReadAllText(Directory.GetFiles(protocols, "ESVT*.txt").Single(), Text.Encoding.Default))
+        Finally
+            CloseMainWindow()
+            Common.gPathProtokol = keptProtocols
+        End Try
+    End Sub
+
+    ' 13.3 4512-У → ЭСВТ → Журнал регистрации архивных файлов: the registered archive is listed; marked «Принят» with
+    ' the CB's notice file, which is stored with it. (13.7, 13.11, 13.15 and the 788-П journals 13.31, 13.35 take
+    ' the same path.)
+    <Fact>
+    Public Sub EsvtJournal_StoresTheArchivesStatusAndNotice()
+        ReadBCCASSET()
+        Dim arj = "AE_" & Guid.NewGuid().ToString("N").Substring(0, 8) & ".ARJ"
+        Dim id = Insert(db.ConnectionString(), "U4512_ESVT_INSERT", "@FILE_ID", "@NUM_F", 1, "@DATE_F", Common.gBaseDate.Date,
+                        "@DATE_O", Common.gBaseDate.Date, "@ARJFILENAME", arj, "@ARJFILEPATH", Path.GetTempPath(), "@PR_KVITOK", "0")
+        Dim notice = Path.Combine(NewFolder(), "UV_" & arj & ".xml")
+        File.WriteAllText(notice, "<?xml version=""1.0""?><Уведомление/>")
+        Dim listed As New List(Of String)
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().Answer(Of Frm4512U_ESVT_JOURNAL)(
+            Sub(f)
+                Dim rows = Field(Of DataSet)(f, "DS").Tables(0).Rows.Cast(Of DataRow).ToList()
+                listed.AddRange(rows.Select(Function(r) CStr(r("ARJFILENAME"))))
+                f.GridDoc.CurrentRowIndex = rows.FindIndex(Function(r) CInt(r("FILE_ID")) = id)
+                f.cmbPR_KVITOK.SelectedIndex = 1
+                f.tbReplyFile.Text = notice
+                f.btnSave.PerformClick()
+            End Sub)
+            Try
+                Run(main, "mnuESVT_Journal_Click")
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.Contains(answers.Texts, Function(t) t.Contains("Изменения внесены в базу данных."))
+        End Using
+        Assert.Contains(arj, listed)
+        Dim saved = Rows(db.ConnectionString(), "U4512_ESVT_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CInt(r("FILE_ID")) = id)
+        Assert.Equal("1", CStr(saved("PR_KVITOK")))
+        Assert.Equal(Path.GetFileName(notice), CStr(saved("REPLY_FILENAME")))
+        Assert.Equal(File.ReadAllBytes(notice), CType(saved("REPLY"), Byte()).Take(CInt(New FileInfo(notice).Length)).ToArray())
+    End Sub
+
+    ' 13.4 4512-У → ЭСВТ → Приём уведомлений о принятии (непринятии) архивных файлов: the CB's notice in the notices
+    ' folder is read, its archive marked accepted with the notice stored, and the notice moved into the dated
+    ' folder. (13.8, 13.12, 13.16 and the 788-П receptions 13.32, 13.36 take the same path.)
+    <Fact>
+    Public Sub EsvtNotice_MarksTheArchiveAccepted()
+        ReadBCCASSET()
+        Dim arj = "AE_" & Guid.NewGuid().ToString("N").Substring(0, 8) & ".ARJ"
+        Dim id = Insert(db.ConnectionString(), "U4512_ESVT_INSERT", "@FILE_ID", "@NUM_F", 1, "@DATE_F", New Date(2026, 12, 10),
+                        "@DATE_O", New Date(2026, 12, 10), "@ARJFILENAME", arj, "@ARJFILEPATH", Path.GetTempPath(), "@PR_KVITOK", "0")
+        Dim folder = NewFolder()
+        Dim notice = Path.Combine(folder, "UVPSEI_" & arj & ".xml")
+        File.WriteAllText(notice, "<?xml version=""1.0"" encoding=""windows-1251""?><UV><ARH>" & arj & "</ARH><REZ_ARH>принят</REZ_ARH>" &
+                          "<DATE_ARH>10/12/2026</DATE_ARH><DATE_UV>11/12/2026</DATE_UV><TIME_UV>10:15:30</TIME_UV><SIZE_ARH>1024</SIZE_ARH>" &
+                          "<OPER>ЦБ</OPER><TEL_OPER>1</TEL_OPER></UV>", Text.Encoding.GetEncoding(1251))
+        Dim main = MainWindow()
+        Dim kept = Common.gPathToESC4512U_UVED
+        Common.gPathToESC4512U_UVED = folder
+        Dim moved As String = Nothing
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm4512U_ESVT_ARJ_KVIT)(
+                Sub(f)
+                    moved = Path.Combine(folder, f.tbNewDirectory.Text, Path.GetFileName(notice))
+                    f.btnSaveKvitok.PerformClick()
+                End Sub)
+                Run(main, "mnuESVT_UV_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Приём уведомлений осуществлён успешно."))
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathToESC4512U_UVED = kept
+        End Try
+        Dim saved = Rows(db.ConnectionString(), "U4512_ESVT_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CInt(r("FILE_ID")) = id)
+        Assert.Equal("1", CStr(saved("PR_KVITOK")))
+        Assert.Equal(New Date(2026, 12, 11, 10, 15, 30), CDate(saved("D_REPLY")))
+        Assert.Equal(Path.GetFileName(notice), CStr(saved("REPLY_FILENAME")))
+        Assert.False(File.Exists(notice))
+        Assert.True(File.Exists(moved))
+    End Sub
+
+    ' 13.27 4498-У → Настройка → Настройка перечня нарушений: a norm added through its editor is listed.
+    <Fact>
+    Public Sub ViolationNorms_AddedNormIsListed()
+        Dim act = "Инструкция " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim listed As New List(Of String)
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().
+            Answer(Of Frm4498U_TYPES_VIOLATIONS)(
+                Sub(f)
+                    f.tbNAME_REGULATORY_ACT.Text = act
+                    f.tbD_ACCEPT_AKT.Text = "16.08.2017"
+                    f.tbN_ACCEPT_AKT.Text = "181-И"
+                    f.tbPARAGRAPH_NUMBER.Text = "5.7"
+                    Run(f, "FillN_PUNKT")
+                    f.BtnAdd.PerformClick()
+                End Sub).
+            Answer(Of Frm4498U_List_TYPES_VIOLATIONS)(
+                Sub(f)
+                    f.BtnAdd.PerformClick()
+                    ' The list as TYPES_VIOLATIONS_SELECT gives it: act, its date, its point.
+                    listed.AddRange(f.GridList.Rows.Cast(Of DataGridViewRow).Select(
+                        Function(r) String.Join("|", r.Cells("NAME_REGULATORY_ACT").Value, Format(r.Cells("D_ACCEPT_AKT").Value, "dd.MM.yyyy"), r.Cells("N_PUNKT").Value)))
+                End Sub)
+            Try
+                Run(main, "mnu4498U_Types_Violations_Click")
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.Contains(answers.Texts, Function(t) t.Contains("Норма нормативного правового акта добавлена в базу данных."))
+        End Using
+        Assert.Contains(act & "|16.08.2017|5.7", listed)
+    End Sub
+
+    ' 13.28 4498-У → Настройка → Настройка выявления нарушений: the automatic mode's checks go to the settings file and
+    ' the date options to the database.
+    <Fact>
+    Public Sub ViolationDetectionSettings_AreSaved()
+        Dim check As Boolean, moveDate As Boolean
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().Answer(Of Frm4498U_Tuner)(
+            Sub(f)
+                f.chk138_2_3.Checked = Not f.chk138_2_3.Checked
+                f.chkDATE_CHECK_MOVE_TO_NEAR_WORK_DAY.Checked = Not f.chkDATE_CHECK_MOVE_TO_NEAR_WORK_DAY.Checked
+                check = f.chk138_2_3.Checked
+                moveDate = f.chkDATE_CHECK_MOVE_TO_NEAR_WORK_DAY.Checked
+                f.btnSave.PerformClick()
+            End Sub)
+            Try
+                Run(main, "mnu4498U_Tuner_Click")
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.Contains(answers.Texts, Function(t) t.Contains("для режима автоматического выявления нарушений, выполнено."))
+        End Using
+        Assert.Equal(If(check, "1", "0"), INIFILES.GetPrivateIni(Common.gAppName, "I_138_2_3", Common.gBCCASSETFileName))
+        Assert.Equal(If(moveDate, "1", "0"), CStr(Rows(db.ConnectionString(), "TUNER_DATA_SELECT_BY_NAME", "@P_NAME", "DATE_CHECK_MOVE_TO_NEAR_WORK_DAY").Rows(0)("P_VALUE")))
+        Assert.Equal("0", CStr(Rows(db.ConnectionString(), "TUNER_DATA_SELECT_BY_NAME", "@P_NAME", "DATE_VIOLATION_MOVE_TO_NEAR_WORK_DAY").Rows(0)("P_VALUE")))
+        ' The check as it was, for the other tests.
+        INIFILES.SetPrivateIni(Common.gAppName, "I_138_2_3", If(check, "0", "1"), Common.gBCCASSETFileName)
+        [GLOBAL].bln138_2_3_AUTO = Not check
+    End Sub
+
+    ' 13.9 4512-У → ЭКВТ → Формирование электронных сообщений c копиями документов по УК: the chosen e-copy of the UK's
+    ' document is written under its 4512-У name and the name kept with the copy. (13.13 ЭККР takes the same path.)
+    <Fact>
+    Public Sub Ecvt_WritesTheChosenElectronicCopy()
+        Dim nPs As String = Nothing, psID As Integer
+        Dim client = ClientWithUk(nPs, psID)
+        Dim pdf = Text.Encoding.ASCII.GetBytes("%PDF-1.4 copy of the contract")
+        ' An e-copy stored in the database (TYPE_SAVE 2) of the UK's contract, as the list of 4512-У copies shows it.
+        Dim filesID = Insert(db.ConnectionString(), "GRAFIC_FILES_INSERT", "@FILES_ID", "@RESIDENT_ID", client, "@TYPE_SAVE", 2,
+                             "@NAME_FILE", "contract.pdf", "@EXTENSION", "pdf", "@PIC", pdf, "@N_PS", nPs, "@DOCUMENT_DATE", New Date(2024, 1, 15),
+                             "@DOCUMENT_NUMBER", "K-1", "@DOCUMENT_PART_NUMBER", 1, "@DOCUMENT_EXT", "pdf")
+        Dim folder = NewFolder(), protocols = NewFolder()
+        Dim main = MainWindow()
+        Dim keptProtocols = Common.gPathProtokol
+        Common.gPathProtokol = protocols
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm4512U_ECVT)(
+                Sub(f)
+                    Dim residents = Field(Of DataSet)(f, "DS_Residents").Tables(0).Rows.Cast(Of DataRow).ToList()
+                    f.cmbResidents.SelectedIndex = residents.FindIndex(Function(r) CInt(r("RESIDENT_ID")) = client) + 1
+                    f.TbFilePath.Text = folder
+                    f.tbD_BEG.Text = "01.01.2024"
+                    f.btnSelect.PerformClick()
+                    f.btnSelectAll.PerformClick()
+                    f.btnMakeEC.PerformClick()
+                End Sub)
+                Run(main, "mnuECVT_Make_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Сформированы электронные сообщения ( ЭКВТ )"))
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathProtokol = keptProtocols
+        End Try
+        Dim name = VK.MakeECFileName(nPs, "0000", "20240115", "000001", "pdf")
+        Assert.Equal(pdf, File.ReadAllBytes(Path.Combine(folder, name)))
+        Dim copy = Rows(db.ConnectionString(), "GRAFIC_FILES_SELECT_BY_ID", "@RESIDENT_ID", client, "@FILES_ID", filesID).Rows(0)
+        Assert.Equal(name, CStr(copy("EC4512U")))
+        Assert.Contains(name, File.ReadAllText(Directory.GetFiles(protocols, "ECVT*.txt").Single(), Text.Encoding.Default))
+    End Sub
+
+    ' 13.2 4512-У → ЭСВТ → Формирование архивных файлов: the signed messages are listed; without the archiver ARJ32.EXE
+    ' (a Windows program, not shipped) the programme says where it looked and registers no archive. (13.6, 13.10,
+    ' 13.14 and the 788-П archives 13.30, 13.34 take the same path.)
+    <Fact>
+    Public Sub EsvtArchive_WithoutTheArchiverIsNotMade()
+        Dim nPs = (New Random().Next(10000000, 99999999)).ToString() & "/1000/0000/1/1"
+        Dim messages = NewFolder(), archives = NewFolder(), protocols = NewFolder()
+        ReadBCCASSET()
+        Dim message = Path.Combine(messages, VK.MakeXMlFileName_138(nPs))
+        File.WriteAllText(message, "<TRANSPORT/>")
+        Dim before = Rows(db.ConnectionString(), "U4512_ESVT_SELECT").Rows.Count
+        Dim listed As New List(Of String)
+        Dim main = MainWindow()
+        Dim kept = {Common.gPathToESC4512U_KA_Secret, Common.gPathToESC4512U_ARJ, Common.gPathProtokol}
+        Common.gPathToESC4512U_KA_Secret = messages
+        Common.gPathToESC4512U_ARJ = archives
+        Common.gPathProtokol = protocols
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm4512U_ESVT_ARJ)(
+                Sub(f)
+                    listed.AddRange(Field(Of DataSet)(f, "DSXml").Tables(0).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("FileName"))))
+                    f.cmbFIO.Text = "Иванов И.И."
+                    f.tbDOLGNOST.Text = "Начальник отдела"
+                    f.tbTELEFON.Text = "100-00-00"
+                    f.btnSelectAll.PerformClick()
+                    f.btnMakeFile.PerformClick()
+                End Sub)
+                answers.Yes = True
+                Run(main, "mnuESVT_Arj_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Не найден файл") AndAlso t.Contains("ARJ32.EXE"))
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Архивный файл не сформирован."))
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathToESC4512U_KA_Secret = kept(0)
+            Common.gPathToESC4512U_ARJ = kept(1)
+            Common.gPathProtokol = kept(2)
+        End Try
+        Assert.Equal({Path.GetFileName(message)}, listed)
+        Assert.Empty(Directory.GetFiles(archives))
+        Assert.Equal(before, Rows(db.ConnectionString(), "U4512_ESVT_SELECT").Rows.Count)
+    End Sub
+
+    ' 13.21 4498-У → Выявление нарушений: detection for the chosen period is run and its violations listed, those of
+    ' another period not.
+    <Fact>
+    Public Sub Violations_DetectionListsThePeriodsViolations()
+        Dim nPs As String = Nothing, psID As Integer
+        Dim client = ClientWithUk(nPs, psID)
+        Dim listed As New List(Of Integer)
+        Dim ids As New List(Of Integer)
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().Answer(Of Frm4498U)(
+            Sub(f)
+                Dim year = Field(Of ComboBox)(f, "cmbYear").Text
+                Dim month = (Field(Of ComboBox)(f, "cmbMonth").SelectedIndex + 1).ToString("00")
+                Dim decade = Field(Of ComboBox)(f, "cmbDecade").SelectedIndex + 1
+                For Each period In {month, If(month = "01", "02", "01")}
+                    ids.Add(Insert(db.ConnectionString(), "VIOLATIONS_INSERT", "@VIOLATION_ID", "@YEAR", year, "@MONTH", period, "@DECADE", decade,
+                                   "@RESIDENT_ID", client, "@PS_ID", psID, "@DATE_VIOLATION", New Date(2024, 3, 1), "@KOD_VAL", "840",
+                                   "@SUM_VIOLATION", 1000D, "@N_ACCEPT_AKT", "181-И", "@N_PUNKT", "5.7", "@NAMER", "ООО", "@VIOLATION_NPP", 1))
+                Next
+                f.BtnRunFilter.PerformClick()
+                Dim grid = Field(Of DataGridView)(f, "GridVIOL")
+                listed.AddRange(grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("VIOLATION_ID").Value)))
+            End Sub)
+            answers.Yes = True
+            Try
+                Run(main, "mnu4498_Make_ES_EVBK_ESPD_Click")
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("Ошибка при выполнении"))
+        End Using
+        Assert.Contains(ids(0), listed)
+        Assert.DoesNotContain(ids(1), listed)
+    End Sub
+
+    ' 13.22 Выявление нарушений → «Добавить» → «Добавить нарушение»: a violation entered by hand for the client, with the
+    ' norm picked from the list of norms, is saved for the chosen period and listed.
+    <Fact>
+    Public Sub Violations_AddedByHandIsSavedAndListed()
+        Dim nPs As String = Nothing, psID As Integer
+        Dim client = ClientWithUk(nPs, psID)
+        Dim norm = Insert(db.ConnectionString(), "TYPES_VIOLATIONS_INSERT", "@VIOLATION_TYPE", "@N_ACCEPT_AKT", "181-И",
+                          "@D_ACCEPT_AKT", New Date(2017, 8, 16), "@N_PUNKT", "5.7", "@NAME_REGULATORY_ACT", "Инструкция 181-И")
+        Dim listed As New List(Of Integer)
+        Dim main = MainWindow()
+        FrmMDI_RESIDENTS.RefreshResidents(BCCAS.Data.RowSelect.Down, client)
+        MDI.SelectDocument(MDI.MDIForm.Residents)
+        Using answers = New ModalAnswers().
+            Answer(Of Frm4498U)(
+                Sub(f)
+                    Run(f, "BtnAdd_Click")
+                    ' The card's own refresh (psbtnRunFilter.PerformClick) does nothing under Mono while the card is open
+                    ' over this window (Mono disables the owner); the list is refreshed as the user would.
+                    f.BtnRunFilter.PerformClick()
+                    Dim grid = Field(Of DataGridView)(f, "GridVIOL")
+                    listed.AddRange(grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("VIOLATION_ID").Value)))
+                End Sub).
+            Answer(Of FrmQuestion)(Sub(f) f.btnAdd.PerformClick()).
+            Answer(Of Frm4498U_List_TYPES_VIOLATIONS)(
+                Sub(f)
+                    f.GridList.CurrentCell = f.GridList.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("VIOLATION_TYPE").Value) = norm).Cells("VIOLATION_TYPE")
+                    f.BtnSelect.PerformClick()
+                End Sub).
+            Answer(Of Frm4498U_ADD)(
+                Sub(f)
+                    Dim residents = Field(Of DataSet)(f, "DS_Residents").Tables(0).Rows.Cast(Of DataRow).ToList()
+                    f.cmbResident.SelectedIndex = residents.FindIndex(Function(r) CInt(r("RESIDENT_ID")) = client)
+                    f.tbDATE_VIOLATION.Text = "01.03.2024"
+                    f.cmbKOD_VAL.Text = "840"
+                    f.tbSUM_VIOLATION.Text = "1500"
+                    f.btnMove.PerformClick()
+                    f.BtnAdd.PerformClick()
+                End Sub)
+            answers.Yes = True
+            Try
+                Run(main, "mnu4498_Make_ES_EVBK_ESPD_Click")
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.Contains(answers.Texts, Function(t) t.Contains("Нарушение добавлено в базу данных."))
+        End Using
+        Dim saved = Rows(db.ConnectionString(), "VIOLATIONS_SELECT", "@RESIDENT_ID", client).Rows.Cast(Of DataRow).Single()
+        Assert.Equal(norm, CInt(saved("VIOLATION_TYPE")))
+        Assert.Equal(1500D, CDec(saved("SUM_VIOLATION")))
+        Assert.Equal("840", CStr(saved("KOD_VAL")))
+        Assert.Equal(New Date(2024, 3, 1), CDate(saved("DATE_VIOLATION")))
+        Assert.Contains(CInt(saved("VIOLATION_ID")), listed)
+    End Sub
+
+End Class

@@ -1,0 +1,694 @@
+' Group 14 of notes/jobs.md: exchange with FTS / FNS, through the main window's own menu handlers and the forms they
+' open (14.5 and 14.13 are in Jobs13_ExchangeTests.vb).
+Imports System.IO
+Imports System.Reflection
+
+<Collection("Database")>
+Public Class Jobs14_FtsTests
+    Private ReadOnly db As DatabaseFixture
+
+    Public Sub New(db As DatabaseFixture)
+        Me.db = db
+    End Sub
+
+    ''' <summary>A fresh folder under the temp folder.</summary>
+    Private Shared Function NewFolder(prefix As String) As String
+        Return Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), prefix & Guid.NewGuid().ToString("N"))).FullName
+    End Function
+
+    ''' <summary>
+    ''' A detail of the signed-in bank as the exchanges read it; returns the one it replaces (the seed bank has no
+    ''' KPP).
+    ''' </summary>
+    Private Shared Function SetBankField(name As String, value As String) As String
+        Common.gBankRegNumber.ToString()
+        Dim session = GetType(BCCAS.Bank).Assembly.GetType("BCCAS.Session")
+        Dim bank = session.GetField("Bank", BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Static).GetValue(Nothing)
+        Dim values = DirectCast(GetType(BCCAS.Bank).GetField("_values", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(bank), Dictionary(Of String, String))
+        Dim old As String = Nothing
+        values.TryGetValue(name, old)
+        values(name) = value
+        Return If(old, "")
+    End Function
+
+    ''' <summary>A code of a reference list the FTS messages are checked against (procedure LIST_SELECT_NAME).</summary>
+    Private Sub SeedCode(list As String, kod As String)
+        If Rows(db.ConnectionString(), list & "_SELECT_NAME", "@KOD", kod).Rows.Count = 0 Then
+            Using con As New SqlClient.SqlConnection(db.ConnectionString())
+                con.Open()
+                Dim cmd As New SqlClient.SqlCommand(list & "_INSERT", con) With {.CommandType = CommandType.StoredProcedure}
+                cmd.Parameters.AddWithValue("@KOD", kod)
+                cmd.Parameters.AddWithValue("@NAME", list & " " & kod)
+                cmd.ExecuteNonQuery()
+            End Using
+        End If
+    End Sub
+
+    ''' <summary>An ES of 1459-П about one DT, named and laid out as FTS sends it (ESDT_BNK).</summary>
+    Private Shared Function GtdEs(folder As String, nEs As Long, regn As String, nPc As String, inn As String) As String
+        Dim today = Date.Today
+        Dim nd = "10702070/" & today.AddDays(-3).ToString("ddMMyy") & "/" & (nEs Mod 10000000).ToString("0000000")
+        Dim name = "DT" & nd.Replace("/", "_") & "_B_" & regn & "_0000_" & today.ToString("yy") & nEs.ToString("0000000000") & ".xml"
+        Dim d = Function(x As Date) x.ToString("dd'/'MM'/'yyyy")
+        Dim xml = "<?xml version=""1.0"" encoding=""windows-1251""?>" & vbCrLf &
+            "<?xml-stylesheet type=""text/xsl"" href=""esdt_bnk.xsl""?>" & vbCrLf &
+            "<ESDT_BNK><N_ESDT>" & nEs & "</N_ESDT><D_ESDT>" & d(today) & "</D_ESDT><TIME_ESDT>10:00:00</TIME_ESDT>" &
+            "<RCP_ESDT_REGN_B>" & regn & "</RCP_ESDT_REGN_B><RCP_ESDT_FIL_B>0000</RCP_ESDT_FIL_B><NFILE_ESDT>" & name & "</NFILE_ESDT>" &
+            "<ND>" & nd & "</ND><N_PC>" & nPc & "</N_PC><G011>ИМ</G011><G0121>40</G0121><G07/><G090/><G091>" & inn & "</G091><G097/><G092/>" &
+            "<G221>USD</G221><G222>1000.00</G222><G28221>010</G28221><G28212/><GD0>10</GD0><GD1>" & d(today.AddDays(-3)) & "</GD1><DEL_ND/>" &
+            "<DMODIFY>" & d(today.AddDays(-2)) & "</DMODIFY><TMODIFY>09:00:00</TMODIFY><OPER>Таможенник</OPER><TEL_OPER>100</TEL_OPER>" &
+            "<G40></G40><G44><G44_REC><G441>01011</G441><G442>K-1</G442><G443>" & d(today.AddDays(-30)) & "</G443></G44_REC></G44></ESDT_BNK>"
+        File.WriteAllText(Path.Combine(folder, name), xml, Text.Encoding.Default)
+        Return name
+    End Function
+
+    ''' <summary>An ES of 347-П about one statistical form, named and laid out as FTS sends it (ESSF_BNK).</summary>
+    Private Shared Function StatEs(folder As String, nEs As Long, regn As String, nPc As String) As String
+        Dim today = Date.Today
+        Dim regnum = "10702070/" & today.AddDays(-3).ToString("ddMMyy") & "/" & (nEs Mod 10000000).ToString("0000000")
+        Dim name = "SF" & regnum.Replace("/", "_") & "_B_" & regn & "_0000_" & today.ToString("yy") & nEs.ToString("0000000000") & ".xml"
+        Dim d = Function(x As Date) x.ToString("dd'/'MM'/'yyyy")
+        Dim xml = "<?xml version=""1.0"" encoding=""windows-1251""?>" & vbCrLf &
+            "<?xml-stylesheet type=""text/xsl"" href=""essf_bnk.xsl""?>" & vbCrLf &
+            "<ESSF_BNK><N_ESSF>" & nEs & "</N_ESSF><D_ESSF>" & d(today) & "</D_ESSF><TIME_ESSF>10:00:00</TIME_ESSF>" &
+            "<RCP_ESSF_REGN_B>" & regn & "</RCP_ESSF_REGN_B><RCP_ESSF_FIL_B>0000</RCP_ESSF_FIL_B><NFILE_ESSF>" & name & "</NFILE_ESSF>" &
+            "<REGNUM>" & regnum & "</REGNUM><REGNUM_CANCEL/><N_PC>" & nPc & "</N_PC><G04>ЭК</G04><G03_OGRN/><G03_INN>7701234567</G03_INN>" &
+            "<G03_KPP>770101001</G03_KPP><G03_NAM>ООО «Экспортёр»</G03_NAM><G07_KOD>USD</G07_KOD><G07_STOIM>500.00</G07_STOIM>" &
+            "<G06_KOD>276</G06_KOD><G08_KOD>643</G08_KOD><DATE_O>" & today.AddMonths(-1).ToString("MM'/'yyyy") & "</DATE_O><DATE_CANCEL/><DEL_SF/>" &
+            "<UPD_SF>" & d(today.AddDays(-1)) & " 09:00:00</UPD_SF><OPER>Таможенник</OPER><TEL_OPER>100</TEL_OPER>" &
+            "<G10><G10_REC><G10_NAMD>Контракт</G10_NAMD><G10_NUMD>K-1</G10_NUMD><G10_DATD>" & d(today.AddDays(-30)) & "</G10_DATD></G10_REC></G10></ESSF_BNK>"
+        File.WriteAllText(Path.Combine(folder, name), xml, Text.Encoding.Default)
+        Return name
+    End Function
+
+    ' 14.1 Приём ЭС из ФТС России о декларациях на товары: the form lists the ES of its folder, takes the chosen ones
+    ' (the DT and the errors found go to the database), writes a receipt for each into the receipts folder chosen,
+    ' and keeps a protocol. An ES addressed to another bank gets its error in the receipt; the next ES is
+    ' checked afresh.
+    <Fact>
+    Public Sub GtdEs_TakesTheMessagesAndWritesTheirReceipts()
+        ReadBCCASSET()
+        Dim esDir = NewFolder("esdt_"), kvitDir = NewFolder("kvit_"), chosenDir = NewFolder("kvit_"), protocols = NewFolder("prot_")
+        Dim nEs = CLng(Date.Now.Ticks Mod 1000000000L) * 10
+        Dim nPc = "2401" & (nEs Mod 9000 + 1000) & "/1000/0000/2/1"
+        Dim inn = "7701234567"
+        Dim resident = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Импортёр»", "@NAMER_FOR_LIST", "ООО «Импортёр»")
+        Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", resident, "@N_PS", nPc, "@PS_INN", inn)
+        SeedCode("VID_TYPES_SDELKI", "010")
+        SeedCode("VID_GTD_RESULT", "10")
+        Dim foreign = GtdEs(esDir, nEs, "2000", nPc, inn)
+        Dim ours = GtdEs(esDir, nEs + 1, "1000", nPc, inn)
+        Dim listed As New List(Of String)
+        Dim main = MainWindow()
+        Dim kept = {Common.gPathFromFTS_1459PP_EM, Common.gPathToFTS_1459PP_KVIT, Common.gPathProtokol}
+        Common.gPathFromFTS_1459PP_EM = esDir
+        Common.gPathToFTS_1459PP_KVIT = kvitDir
+        Common.gPathProtokol = protocols
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmGTD_ES)(
+                Sub(f)
+                    Assert.Equal(esDir, f.tbPathToEM.Text)
+                    Assert.Equal(kvitDir, f.tbPathToKVIT.Text)
+                    For Each r As DataGridViewRow In f.GridDoc.Rows
+                        listed.Add(CStr(r.Cells("FileName").Value))
+                    Next
+                    ' An error receipt for an archive can be asked for once the archive is named.
+                    Assert.False(f.btnMakeErrKvitARJ.Enabled)
+                    f.tbARJName.Text = Path.Combine(esDir, "ESDT_1000_0000_000001.ARJ")
+                    Assert.True(f.btnMakeErrKvitARJ.Enabled)
+                    ' The receipts folder is chosen anew (the folder dialog opens at the saved one).
+                    Common.gPathToFTS_1459PP_KVIT = chosenDir
+                    f.BtnFolderBrowserKVIT.PerformClick()
+                    Assert.Equal(chosenDir, f.tbPathToKVIT.Text)
+                    f.GridDoc.ChooseAllRows(True)
+                    f.btnSaveES.PerformClick()
+                End Sub)
+                answers.Yes = True
+                Run(main, "MnuGTD_ES_Click")
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathFromFTS_1459PP_EM = kept(0)
+            Common.gPathToFTS_1459PP_KVIT = kept(1)
+            Common.gPathProtokol = kept(2)
+        End Try
+        Assert.Equal({foreign, ours}, listed.ToArray())
+
+        Dim details = Rows(db.ConnectionString(), "GTD_ARJ_FTS_DETAILS_SELECT").Rows.Cast(Of DataRow)
+        Dim ourRow = details.Single(Function(r) r("NFILE_ESDT").ToString() = ours)
+        Dim foreignRow = details.Single(Function(r) r("NFILE_ESDT").ToString() = foreign)
+        Assert.Equal(nPc, CStr(ourRow("N_PC")))
+        ' The DT of the right bank's ES is stored; the other's errors are kept instead.
+        Assert.Equal(New String() {}, Rows(db.ConnectionString(), "GTD_ES_ERROR_SELECT", "@GTD_ARJ_FTS_DETAILS_ID", ourRow("GTD_ARJ_FTS_DETAILS_ID")).Rows.Cast(Of DataRow).Select(Function(r) r("KOD").ToString()).ToArray())
+        Assert.Contains(Rows(db.ConnectionString(), "GTD_SELECT").Rows.Cast(Of DataRow), Function(r) r("GTD_ARJ_FTS_DETAILS_ID").ToString() = CStr(ourRow("GTD_ARJ_FTS_DETAILS_ID")))
+        Assert.Equal({"17"}, Rows(db.ConnectionString(), "GTD_ES_ERROR_SELECT", "@GTD_ARJ_FTS_DETAILS_ID", foreignRow("GTD_ARJ_FTS_DETAILS_ID")).Rows.Cast(Of DataRow).Select(Function(r) r("KOD").ToString()).ToArray())
+
+        ' Each ES has its receipt in the receipts folder, stored with it; the error is named in the other's receipt.
+        For Each row In {ourRow, foreignRow}
+            Dim kvit = Path.Combine(chosenDir, CStr(Rows(db.ConnectionString(), "GTD_ARJ_FTS_DETAILS_SELECT", "@NFILE_ESDT", row("NFILE_ESDT")).Rows(0)("KVIT_FILENAME")))
+            Dim body = File.ReadAllText(kvit, Text.Encoding.Default)
+            Assert.Contains("<NFILE_ESDT>" & CStr(row("NFILE_ESDT")) & "</NFILE_ESDT>", body)
+            Assert.Equal(row Is foreignRow, body.Contains("<KOD_ERR_ESDT>017</KOD_ERR_ESDT>"))
+            Assert.Equal(row Is ourRow, Not body.Contains("<ERRORS_ESDT"))
+        Next
+        Dim protocol = File.ReadAllText(Directory.GetFiles(protocols).Single(), Text.Encoding.Default)
+        Assert.Contains(esDir, protocol)
+        Assert.Contains("Всего обработано ЭС    - 2", protocol)
+    End Sub
+
+    ' 14.7 Приём ЭС из ФТС России о статистических формах: as 14.1 for the statistical forms.
+    <Fact>
+    Public Sub StatEs_TakesTheMessagesAndWritesTheirReceipts()
+        ReadBCCASSET()
+        Dim esDir = NewFolder("essf_"), kvitDir = NewFolder("kvit_"), protocols = NewFolder("prot_")
+        Dim nEs = CLng(Date.Now.Ticks Mod 1000000000L) * 10
+        Dim nPc = "2402" & (nEs Mod 9000 + 1000) & "/1000/0000/1/1"
+        Dim resident = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Экспортёр»", "@NAMER_FOR_LIST", "ООО «Экспортёр»")
+        Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", resident, "@N_PS", nPc)
+        Dim foreign = StatEs(esDir, nEs, "2000", nPc)
+        Dim ours = StatEs(esDir, nEs + 1, "1000", nPc)
+        Dim listed As New List(Of String)
+        Dim main = MainWindow()
+        Dim kept = {Common.gPathFromFTS_347PP_EM, Common.gPathToFTS_347PP_KVIT, Common.gPathProtokol}
+        Common.gPathFromFTS_347PP_EM = esDir
+        Common.gPathToFTS_347PP_KVIT = kvitDir
+        Common.gPathProtokol = protocols
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmSTAT_ES)(
+                Sub(f)
+                    Assert.Equal(esDir, f.tbPathToEM.Text)
+                    Assert.Equal(kvitDir, f.tbPathToKVIT.Text)
+                    For Each r As DataGridViewRow In f.GridDoc.Rows
+                        listed.Add(CStr(r.Cells("FileName").Value))
+                    Next
+                    ' An error receipt for an archive can be asked for once the archive is named.
+                    Assert.False(f.btnMakeErrKvitARJ.Enabled)
+                    f.tbARJName.Text = Path.Combine(esDir, "ESDT_1000_0000_000001.ARJ")
+                    Assert.True(f.btnMakeErrKvitARJ.Enabled)
+                    f.GridDoc.ChooseAllRows(True)
+                    f.btnSaveES.PerformClick()
+                End Sub)
+                Run(main, "MnuSTAT_ES_Click")
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathFromFTS_347PP_EM = kept(0)
+            Common.gPathToFTS_347PP_KVIT = kept(1)
+            Common.gPathProtokol = kept(2)
+        End Try
+        Assert.Equal({foreign, ours}, listed.ToArray())
+
+        Dim details = Rows(db.ConnectionString(), "STAT_ARJ_FTS_DETAILS_SELECT").Rows.Cast(Of DataRow)
+        Dim ourRow = details.Single(Function(r) r("NFILE_ESSF").ToString() = ours)
+        Dim foreignRow = details.Single(Function(r) r("NFILE_ESSF").ToString() = foreign)
+        Assert.Equal(New String() {}, Rows(db.ConnectionString(), "STAT_ES_ERROR_SELECT", "@STAT_ARJ_FTS_DETAILS_ID", ourRow("STAT_ARJ_FTS_DETAILS_ID")).Rows.Cast(Of DataRow).Select(Function(r) r("KOD").ToString()).ToArray())
+        Assert.Equal({"16"}, Rows(db.ConnectionString(), "STAT_ES_ERROR_SELECT", "@STAT_ARJ_FTS_DETAILS_ID", foreignRow("STAT_ARJ_FTS_DETAILS_ID")).Rows.Cast(Of DataRow).Select(Function(r) r("KOD").ToString()).ToArray())
+        ' The statistical form of the right bank's ES is stored.
+        Assert.Contains(Rows(db.ConnectionString(), "STAT_SELECT").Rows.Cast(Of DataRow), Function(r) r("STAT_ARJ_FTS_DETAILS_ID").ToString() = CStr(ourRow("STAT_ARJ_FTS_DETAILS_ID")) AndAlso r("N_PC").ToString() = nPc)
+
+        For Each row In {ourRow, foreignRow}
+            Dim kvit = Path.Combine(kvitDir, CStr(Rows(db.ConnectionString(), "STAT_ARJ_FTS_DETAILS_SELECT", "@NFILE_ESSF", row("NFILE_ESSF")).Rows(0)("KVIT_FILENAME")))
+            Dim body = File.ReadAllText(kvit, Text.Encoding.Default)
+            Assert.Contains("<NFILE_ESSF>" & CStr(row("NFILE_ESSF")) & "</NFILE_ESSF>", body)
+            Assert.Equal(row Is foreignRow, body.Contains("<KOD_ERR_ESSF>016</KOD_ERR_ESSF>"))
+            Assert.Equal(row Is ourRow, Not body.Contains("<ERRORS_ESSF"))
+        Next
+        Dim protocol = File.ReadAllText(Directory.GetFiles(protocols).Single(), Text.Encoding.Default)
+        Assert.Contains(esDir, protocol)
+        Assert.Contains("Всего обработано ЭС    - 2", protocol)
+    End Sub
+
+    ''' <summary>
+    ''' The list of corrective declarations (or statistical forms) the menu opens, for the client and UK chosen, shown
+    ''' in the window; what the report viewer shows.
+    ''' </summary>
+    Private Function CorrectiveList(menu As String, client As String, nPs As String) As String
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmOTCHET_KOR_DT)(
+                Sub(f)
+                    f.cmbResidents.SelectedIndex = f.cmbResidents.Items.IndexOf(client)
+                    f.cmbPS.SelectedIndex = f.cmbPS.Items.IndexOf(nPs)
+                    f.RadioBtnPrintWindow.Checked = True
+                    f.btnPrint.PerformClick()
+                End Sub)
+                Run(main, menu)
+            End Using
+            Dim viewer = DirectCast(GetType(FrmReportViewer).GetField("Viewer", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), Control)
+            Return If(viewer.Controls.Count = 0, "", viewer.Controls(0).Text)
+        Finally
+            For Each f In Application.OpenForms.Cast(Of Form).ToList()
+                If TypeOf f Is FrmReportViewer Then f.Dispose()
+            Next
+            CloseMainWindow()
+        End Try
+    End Function
+
+    ''' <summary>A client with one UK and one corrected PD of the given document number; the UK's number.</summary>
+    Private Function ClientWithCorrectedPd(client As String, nGtd As String) As String
+        Dim id = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", client, "@NAMER_FOR_LIST", client)
+        Dim nPs = "2403" & (id Mod 9000 + 1000) & "/1000/0000/2/1"
+        Dim ps = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", id, "@N_PS", nPs)
+        Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@RC", "@RESIDENT_ID", id, "@PS_ID", ps, "@N_GTD", nGtd, "@KODD", "01_3")
+        Return nPs
+    End Function
+
+    ' 14.6 Список корректирующих деклараций на товары: the corrected DT of the client and UK chosen reach the report.
+    <Fact>
+    Public Sub CorrectiveDeclarations_ListsThoseOfTheChosenUK()
+        ReadBCCASSET()
+        Dim tag = Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim nPs = ClientWithCorrectedPd("ООО «КДТ " & tag & "»", "10702030/010224/" & tag & "1")
+        ClientWithCorrectedPd("ООО «Другой " & tag & "»", "10702030/010224/" & tag & "2")
+        Dim shown = CorrectiveList("mnuKDT_REPORTfromFTSMnu_Click", "ООО «КДТ " & tag & "»", nPs)
+        Assert.Contains("SPR_CONFIRM_SELECT_KOR_GTD", shown)
+        Assert.Contains("10702030/010224/" & tag & "1", shown)
+        Assert.DoesNotContain("10702030/010224/" & tag & "2", shown)
+    End Sub
+
+    ' 14.10 Список корректирующих статистических форм: the same for the statistical forms.
+    <Fact>
+    Public Sub CorrectiveStatisticalForms_ListsThoseOfTheChosenUK()
+        ReadBCCASSET()
+        Dim tag = Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim nPs = ClientWithCorrectedPd("ООО «КСФ " & tag & "»", "10702030/010224/" & tag & "3")
+        Dim shown = CorrectiveList("mnuKSF_REPORTfromFTSMnu_Click", "ООО «КСФ " & tag & "»", nPs)
+        Assert.Contains("SPR_CONFIRM_SELECT_KOR_STAT", shown)
+        Assert.Contains("10702030/010224/" & tag & "3", shown)
+    End Sub
+
+    ' 14.4 Приём уведомлений о принятии (непринятии) архивных файлов: the FTS notices of the folder are listed with
+    ' their status; a notice taken marks its archive in the journal and is moved into the dated subfolder.
+    <Fact>
+    Public Sub GtdArchiveNotices_MarkTheArchiveAccepted()
+        ReadBCCASSET()
+        Dim uvDir = NewFolder("uved_")
+        Dim arj = "KESDT_1000_0000_" & Date.Today.ToString("yyyyMMdd") & "_" & (Date.Now.Ticks Mod 900 + 100)
+        Dim id = Insert(db.ConnectionString(), "GTD_ARJ_BANK_INSERT", "@GTD_ARJ_BANK_ID", "@ARJFILENAME", arj & ".arj", "@NUM_F", 1, "@DATE_F", Date.Today)
+        Dim notice = "UV" & arj & ".xml"
+        File.WriteAllText(Path.Combine(uvDir, notice), "Архивный файл " & arj & ".arj" & vbCrLf & "Результат: принят" & vbCrLf, Text.Encoding.GetEncoding(1251))
+        Dim status As String = Nothing
+        Dim main = MainWindow()
+        Dim kept = Common.gPathFromFTS_1459PP_UVED
+        Common.gPathFromFTS_1459PP_UVED = uvDir
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmGTD_ARJ_KVITOK)(
+                Sub(f)
+                    Dim row = f.GridDoc.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("FileName").Value) = notice)
+                    status = CStr(row.Cells("STATUS_CHECK").Value)
+                    f.GridDoc.ChooseAllRows(True)
+                    f.btnSaveKvitok.PerformClick()
+                End Sub)
+                Run(main, "MnuFrmGTD_ARJ_KVITOK_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Приём уведомлений осуществлён успешно."))
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathFromFTS_1459PP_UVED = kept
+        End Try
+        Assert.Equal("принят", status)
+        Dim saved = Rows(db.ConnectionString(), "GTD_ARJ_BANK_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("GTD_ARJ_BANK_ID").ToString() = CStr(id))
+        Assert.Equal("1", CStr(saved("STATUS_CHECK")))
+        Assert.Equal(notice, CStr(saved("KVIT_FILENAME")))
+        Assert.False(File.Exists(Path.Combine(uvDir, notice)))
+        Assert.True(File.Exists(Path.Combine(uvDir, Date.Today.ToString("dd.MM.yyyy"), notice)))
+    End Sub
+
+    ' 14.3 Журнал регистрации архивных файлов (1459-П): the bank's archives are listed; the status of one is set,
+    ' another is deleted.
+    <Fact>
+    Public Sub GtdArchiveJournal_SetsStatusAndDeletes()
+        ReadBCCASSET()
+        Dim tag = (Date.Now.Ticks Mod 900 + 100).ToString()
+        Dim kept = Insert(db.ConnectionString(), "GTD_ARJ_BANK_INSERT", "@GTD_ARJ_BANK_ID", "@ARJFILENAME", "KESDT_1000_0000_20240105_" & tag & ".arj", "@NUM_F", 1, "@DATE_F", #1/5/2024#)
+        Dim deleted = Insert(db.ConnectionString(), "GTD_ARJ_BANK_INSERT", "@GTD_ARJ_BANK_ID", "@ARJFILENAME", "KESDT_1000_0000_20240106_" & tag & ".arj", "@NUM_F", 2, "@DATE_F", #1/6/2024#)
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmGTD_ARJ_JOURNAL)(
+                Sub(f)
+                    Dim rowOf = Function(id As Integer) f.GridDoc.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("FILE_ID").Value) = id)
+                    f.GridDoc.CurrentCell = rowOf(kept).Cells("ARJFILENAME")
+                    f.cmbSTATUS.SelectedIndex = 1
+                    f.tbDATE_O.Text = "10.01.2024"
+                    f.tbPRIM.Text = "Принят ФТС"
+                    f.btnSave.PerformClick()
+                    f.GridDoc.CurrentCell = rowOf(deleted).Cells("ARJFILENAME")
+                    f.btnDel.PerformClick()
+                End Sub)
+                answers.Yes = True
+                Run(main, "MnuGTD_ARJ_JOURNAL_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Изменения внесены в базу данных."))
+            End Using
+        Finally
+            CloseMainWindow()
+        End Try
+        Dim journal = Rows(db.ConnectionString(), "GTD_ARJ_BANK_SELECT").Rows.Cast(Of DataRow).ToList()
+        Dim saved = journal.Single(Function(r) r("FILE_ID").ToString() = CStr(kept))
+        Assert.Equal("1", CStr(saved("STATUS_CHECK")))
+        Assert.Equal("Принят ФТС", CStr(saved("PRIM")))
+        Assert.Equal(#1/10/2024#, CDate(saved("DATE_O")))
+        Assert.DoesNotContain(journal, Function(r) r("FILE_ID").ToString() = CStr(deleted))
+    End Sub
+
+    ' 14.8 347-П archives: a notice of acceptance from FTS is taken, and the archive journal then shows the archive
+    ' accepted.
+    <Fact>
+    Public Sub StatArchiveNotices_ShowTheArchiveAcceptedInTheJournal()
+        ReadBCCASSET()
+        Dim uvDir = NewFolder("uved_")
+        Dim arj = "KESSF_1000_0000_" & Date.Today.ToString("yyyyMMdd") & "_" & (Date.Now.Ticks Mod 900 + 100)
+        Dim id = Insert(db.ConnectionString(), "STAT_ARJ_BANK_INSERT", "@STAT_ARJ_BANK_ID", "@ARJFILENAME", arj & ".arj", "@NUM_F", 1, "@DATE_F", Date.Today, "@STATUS_CHECK", 0)
+        Dim notice = "UV" & arj & ".xml"
+        File.WriteAllText(Path.Combine(uvDir, notice), "Архивный файл " & arj & ".arj" & vbCrLf & "Результат: принят" & vbCrLf, Text.Encoding.GetEncoding(1251))
+        Dim shown As String = Nothing
+        Dim main = MainWindow()
+        Dim kept = Common.gPathFromFTS_347PP_UVED
+        Common.gPathFromFTS_347PP_UVED = uvDir
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmSTAT_ARJ_KVITOK)(
+                Sub(f)
+                    f.GridDoc.ChooseAllRows(True)
+                    f.btnSaveKvitok.PerformClick()
+                End Sub).Answer(Of FrmSTAT_ARJ_JOURNAL)(
+                Sub(f)
+                    shown = CStr(f.GridDoc.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("FILE_ID").Value) = id).Cells("PR_KVITOK").FormattedValue)
+                End Sub)
+                Run(main, "MnuFrmSTAT_ARJ_KVITOK_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Приём уведомлений осуществлён успешно."))
+                Run(main, "MnuSTAT_ARJ_JOURNAL_Click")
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathFromFTS_347PP_UVED = kept
+        End Try
+        Assert.Equal("1", shown)
+        Assert.Equal(notice, CStr(Rows(db.ConnectionString(), "STAT_ARJ_BANK_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("FILE_ID").ToString() = CStr(id))("KVIT_FILENAME")))
+    End Sub
+
+    ' 14.14 211-П: Приём справок / квитанций из ФНС России: a certificate of the FNS about an account abroad is read
+    ' into its query, and the file is moved into the dated subfolder.
+    <Fact>
+    Public Sub FnsCertificates_AreTakenIntoTheirQueries()
+        ReadBCCASSET()
+        Dim oldKpp = SetBankField("KPP", "770101001")
+        Dim replies = NewFolder("fns_")
+        Dim esId = Insert(db.ConnectionString(), "PR211_INSERT", "@ES_ID", "@ES_YEAR", "2024", "@ES_D_CREATE", #2/1/2024#, "@N_SCHET", "DE89370400440532013000")
+        Dim name = "ZAS1" & Common.gBankBIK.Substring(2, 7) & "_996520240201_" & esId.ToString("000000") & ".txt"
+        Dim reply = String.Join(vbCrLf, "ИдФайл:F1", "ТелОтпр:100", "ДолжнОтпр:Инспектор", "ФамОтпр:Петрова", "НомЗапр:2024_" & esId,
+                                "ДатаЗапр:01.02.2024", "ИННКО:" & BCCAS.Current.Bank.INN, "КППКО:770101001", "РегНомКО:1000", "НомФ:0",
+                                "НомСпр:15", "ДатаСпр:05.02.2024", "КодНалич:1", "===") & vbCrLf
+        File.WriteAllText(Path.Combine(replies, name), reply, Text.Encoding.GetEncoding(866))
+        Dim main = MainWindow()
+        Dim kept = Common.gPathFromFNS211PR
+        Common.gPathFromFNS211PR = replies
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm211PR_KVITOK)(
+                Sub(f)
+                    f.gridDoc.ChooseAllRows(True)
+                    f.btnSaveKvitok.PerformClick()
+                End Sub)
+                Run(main, "mnu211Pr_KVITOK_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Приём квитанций осуществлён успешно."))
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathFromFNS211PR = kept
+            SetBankField("KPP", oldKpp)
+        End Try
+        Dim query = Rows(db.ConnectionString(), "PR211_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("ES_ID").ToString() = CStr(esId))
+        Assert.Equal("1", CStr(query("FNS_REPLY_TYPE")))
+        Assert.Equal("15", CStr(query("FNS_N_SPR")))
+        Assert.Equal("1", CStr(query("UVED_KOD")))
+        Assert.Equal("Петрова", CStr(query("FNS_FIO")))
+        Assert.True(File.Exists(Path.Combine(replies, Date.Today.ToString("dd.MM.yyyy"), name)))
+    End Sub
+
+    ' 14.9 Список принятых из ФТС России ЭС со статистическими формами: the forms of the client chosen are listed and
+    ' unloaded to Excel.
+    <Fact>
+    Public Sub StatFormsList_ListsAndUnloadsToExcel()
+        ReadBCCASSET()
+        Dim tag = Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim client = "ООО «СФ " & tag & "»"
+        Dim resident = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", client, "@NAMER_FOR_LIST", client)
+        Dim regnum = "10702070/010224/" & tag & "9"
+        Rows(db.ConnectionString(), "STAT_INSERT", "@STAT_ID", "24" & tag & "0001", "@RESIDENT_ID", resident, "@REGNUM", regnum,
+             "@N_PC", "24050001/1000/0000/1/1", "@NAMER", client, "@G04", "ЭК", "@G07_KOD", "USD", "@G07_STOIM", 500D, "@D_LOAD", Date.Today)
+        Dim listed As New List(Of String)
+        Dim before = Directory.GetFiles(Path.GetTempPath(), "Книга*.xlsx").ToList()
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmSF_LOAD_REPORT)(
+                Sub(f)
+                    f.cmbResidents.SelectedIndex = f.cmbResidents.Items.IndexOf(client)
+                    f.btnPrint.PerformClick()
+                    For Each r As DataGridViewRow In f.gridSF.Rows
+                        listed.Add(CStr(r.Cells("REGNUM").FormattedValue))
+                    Next
+                    f.btnExcel.PerformClick()
+                End Sub)
+                Run(main, "mnuSF_REPORTfromFTSMnu_Click")
+            End Using
+        Finally
+            CloseMainWindow()
+        End Try
+        Assert.Equal({regnum}, listed.ToArray())
+        Dim written = Directory.GetFiles(Path.GetTempPath(), "Книга*.xlsx").Except(before).Where(
+            Function(f)
+                Using book As New ClosedXML.Excel.XLWorkbook(f)
+                    Return book.Worksheet(1).CellsUsed().Any(Function(c) c.GetString() = regnum)
+                End Using
+            End Function).ToList()
+        Assert.Single(written)
+        File.Delete(written(0))
+    End Sub
+
+    ' 14.15 172-У: Формирование электронных сообщений: the messages of the UK chosen are written into the folder under
+    ' their names, checked against their schema, with a protocol.
+    <Fact>
+    Public Sub GasPaymentMessages_AreWrittenAndChecked()
+        ReadBCCASSET()
+        Dim esDir = NewFolder("es172_"), protocols = NewFolder("prot_")
+        Dim tag = (Date.Now.Ticks Mod 9000 + 1000).ToString()
+        Dim nPs = "2406" & tag & "/1000/0000/1/1"
+        Dim client = "ООО «Газ " & tag & "»"
+        Dim resident = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", client, "@NAMER_FOR_LIST", client)
+        Dim ps = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", resident, "@N_PS", nPs)
+        Dim es = Text.Encoding.GetEncoding(1251).GetBytes("<?xml version=""1.0"" encoding=""windows-1251""?><TRANSPORT><THEADER><RepType>ufts_vbk</RepType></THEADER><N_PS>" & nPs & "</N_PS></TRANSPORT>")
+        Rows(db.ConnectionString(), "U172_INFO_INSERT", "@RESIDENT_ID", resident, "@PS_ID", ps, "@NPP", 1, "@N_PS", nPs, "@NAMER", client,
+             "@INFO_DATE", Common.gBaseDate, "@INFO_RESULT", 1, "@SELECT_FLAG", False, "@ES_XML", es)
+        Dim main = MainWindow()
+        Dim kept = {Common.gPathToES172U, Common.gPathProtokol}
+        Common.gPathToES172U = esDir
+        Common.gPathProtokol = protocols
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm172U_ES)(
+                Sub(f)
+                    f.cmbResidents.SelectedIndex = f.cmbResidents.Items.IndexOf(client)
+                    f.btnSelect.PerformClick()
+                    f.btnSelectAll.PerformClick()
+                    f.btnMakeXML.PerformClick()
+                End Sub)
+                Run(main, "mnu172U_ES_Make_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Сформированы электронные сообщения"))
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathToES172U = kept(0)
+            Common.gPathProtokol = kept(1)
+        End Try
+        Dim name = "VBK2406" & tag & "_1000_0000_1_1_1000_0000.xml"
+        Assert.Equal(es, File.ReadAllBytes(Path.Combine(esDir, name)))
+        Dim protocol = File.ReadAllText(Directory.GetFiles(protocols).Single(), Text.Encoding.Default)
+        Assert.Contains(name, protocol)
+        Assert.Contains("Соответствует", protocol)
+    End Sub
+
+    ' 14.17 172-У: Журнал регистрации архивных файлов: the archives are listed; the status of one is set, another is
+    ' deleted.
+    <Fact>
+    Public Sub GasArchiveJournal_SetsStatusAndDeletes()
+        ReadBCCASSET()
+        Dim tag = (Date.Now.Ticks Mod 900 + 100).ToString()
+        Dim kept = Insert(db.ConnectionString(), "U172_ES_INSERT", "@FILE_ID", "@ARJFILENAME", "UFTS_" & tag & "_1.arj", "@NUM_F", 1, "@DATE_F", #3/1/2024#, "@DATE_O", #3/1/2024#)
+        Dim deleted = Insert(db.ConnectionString(), "U172_ES_INSERT", "@FILE_ID", "@ARJFILENAME", "UFTS_" & tag & "_2.arj", "@NUM_F", 2, "@DATE_F", #3/2/2024#, "@DATE_O", #3/2/2024#)
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm172U_ES_JOURNAL)(
+                Sub(f)
+                    Dim ts = DirectCast(GetType(Frm172U_ES_JOURNAL).GetField("ts", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), DataGridTableStyle)
+                    Dim fileId = ts.GridColumnStyles.Cast(Of DataGridColumnStyle).ToList().FindIndex(Function(c) c.MappingName = "FILE_ID")
+                    Dim rowOf = Function(id As Integer) Enumerable.Range(0, 1000).First(Function(i) CInt(f.GridDoc(i, fileId)) = id)
+                    f.GridDoc.CurrentRowIndex = rowOf(kept)
+                    f.cmbPR_KVITOK.SelectedIndex = 1
+                    f.tbDATE_O.Text = "05.03.2024"
+                    f.tbPRIM.Text = "Принят ФТС"
+                    f.btnSave.PerformClick()
+                    f.GridDoc.CurrentRowIndex = rowOf(deleted)
+                    f.btnDel.PerformClick()
+                End Sub)
+                answers.Yes = True
+                Run(main, "mnu172U_ES_Journal_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Изменения внесены в базу данных."))
+            End Using
+        Finally
+            CloseMainWindow()
+        End Try
+        Dim journal = Rows(db.ConnectionString(), "U172_ES_SELECT").Rows.Cast(Of DataRow).ToList()
+        Dim saved = journal.Single(Function(r) r("FILE_ID").ToString() = CStr(kept))
+        Assert.Equal("1", saved("PR_KVITOK").ToString())
+        Assert.Equal("Принят ФТС", saved("PRIM").ToString())
+        Assert.Equal(#3/5/2024#, CDate(saved("DATE_O")))
+        Assert.DoesNotContain(journal, Function(r) r("FILE_ID").ToString() = CStr(deleted))
+    End Sub
+
+    ' 14.18 172-У: Приём уведомлений о принятии (непринятии) архивных файлов: a notice of acceptance marks its archive in
+    ' the journal, with the notice kept, and is moved into the dated subfolder.
+    <Fact>
+    Public Sub GasArchiveNotices_MarkTheArchiveAccepted()
+        ReadBCCASSET()
+        Dim uvDir = NewFolder("uv172_")
+        Dim arj = "UFTS_" & (Date.Now.Ticks Mod 900 + 100) & "_3.arj"
+        Dim id = Insert(db.ConnectionString(), "U172_ES_INSERT", "@FILE_ID", "@ARJFILENAME", arj, "@NUM_F", 3, "@DATE_F", #3/1/2024#, "@DATE_O", #3/1/2024#, "@PR_KVITOK", "0")
+        Dim notice = "UVRUBVBK_" & Path.GetFileNameWithoutExtension(arj) & ".xml"
+        File.WriteAllText(Path.Combine(uvDir, notice), "<?xml version=""1.0"" encoding=""utf-8""?><UV><ARH>" & arj & "</ARH><REZ_ARH>принят</REZ_ARH>" &
+                          "<DATE_ARH>01/03/2024</DATE_ARH><DATE_UV>04/03/2024</DATE_UV><TIME_UV>10:00:00</TIME_UV><SIZE_ARH>1024</SIZE_ARH>" &
+                          "<OPER>Иванова</OPER><TEL_OPER>100</TEL_OPER></UV>", New Text.UTF8Encoding(False))
+        Dim main = MainWindow()
+        Dim kept = Common.gPathToES172U_UVED
+        Common.gPathToES172U_UVED = uvDir
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm172U_ES_ARJ_KVIT)(Sub(f) f.btnSaveKvitok.PerformClick())
+                Run(main, "mnu172U_ES_UV_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Приём уведомлений осуществлён успешно."))
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathToES172U_UVED = kept
+        End Try
+        Dim saved = Rows(db.ConnectionString(), "U172_ES_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("FILE_ID").ToString() = CStr(id))
+        Assert.Equal("1", saved("PR_KVITOK").ToString())
+        Assert.Equal(#3/4/2024#, CDate(saved("D_REPLY")).Date)
+        Assert.Equal(notice, saved("REPLY_FILENAME").ToString())
+        Assert.True(File.Exists(Path.Combine(uvDir, Date.Today.ToString("dd.MM.yyyy"), notice)))
+    End Sub
+
+    ' 14.2 Формирование архивных файлов (1459-П): the receipts of the folder are listed and chosen; the archiver
+    ' (ARJ32.EXE, a Windows program) is not shipped, so building stops at the program's own message and no archive is
+    ' registered.
+    <Fact>
+    Public Sub GtdArchives_StopAtTheMissingArchiver()
+        ReadBCCASSET()
+        Dim kvitDir = NewFolder("kvitka_"), arjDir = NewFolder("arj_")
+        Dim receipt = "ET10702070_010324_0012345_B_1000_0000_24" & (Date.Now.Ticks Mod 9000000000L + 1000000000L).ToString() & ".xml"
+        File.WriteAllText(Path.Combine(kvitDir, receipt), "<KVIT_ESDT_BNK/>" & vbCrLf & "КА")
+        Dim before = Rows(db.ConnectionString(), "GTD_ARJ_BANK_SELECT").Rows.Count
+        Dim listed As New List(Of String)
+        Dim main = MainWindow()
+        Dim kept = {Common.gPathToFTS_1459PP_KVIT_Secret, Common.gPathToFTS_1459PP_ARJ_KVIT}
+        Common.gPathToFTS_1459PP_KVIT_Secret = kvitDir
+        Common.gPathToFTS_1459PP_ARJ_KVIT = arjDir
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmGTD_ARJ)(
+                Sub(f)
+                    For Each r As DataGridViewRow In f.GridDoc.Rows
+                        listed.Add(CStr(r.Cells("FileName").Value))
+                    Next
+                    f.GridDoc.ChooseAllRows(True)
+                    f.cmbFIO.Text = "Иванова"
+                    f.tbTELEFON.Text = "100"
+                    f.btnMakeFile.PerformClick()
+                End Sub)
+                Run(main, "MnuGTD_ARJ_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("ARJ32.EXE"))
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Архивный файл не сформирован."))
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathToFTS_1459PP_KVIT_Secret = kept(0)
+            Common.gPathToFTS_1459PP_ARJ_KVIT = kept(1)
+        End Try
+        Assert.Contains(receipt, listed)
+        Assert.Empty(Directory.GetFiles(arjDir))
+        Assert.Equal(before, Rows(db.ConnectionString(), "GTD_ARJ_BANK_SELECT").Rows.Count)
+    End Sub
+
+    ' 14.12 211-П: Формирование архивных файлов: the signed queries of the folder are listed and chosen; the archiver
+    ' (ARJ32.EXE) is not shipped, so packing fails and the archive registered for it is withdrawn again.
+    <Fact>
+    Public Sub FnsArchives_WithdrawTheArchiveWhenPackingFails()
+        ReadBCCASSET()
+        Dim kaDir = NewFolder("ka211_"), arjDir = NewFolder("arj211_")
+        Dim esId = Insert(db.ConnectionString(), "PR211_INSERT", "@ES_ID", "@ES_YEAR", "2024", "@ES_D_CREATE", #2/1/2024#)
+        Dim query = "ZAV1" & Common.gBankBIK.Substring(2, 7) & "_996520240201_" & esId.ToString("000000")
+        Rows(db.ConnectionString(), "PR211_UPDATE", "@ES_ID", esId, "@ES_FILENAME", query)
+        File.WriteAllText(Path.Combine(kaDir, query & ".txt"), "ИдФайл:F1")
+        Dim before = Rows(db.ConnectionString(), "PR211_ARJ_SELECT").Rows.Count
+        Dim listed As New List(Of String)
+        Dim main = MainWindow()
+        Dim kept = {Common.gPathToFNS211PR_ARJ, Common.gPathToFNS211PR_KA_Secret}
+        Common.gPathToFNS211PR_ARJ = arjDir
+        Common.gPathToFNS211PR_KA_Secret = kaDir
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm211PR_ARJ)(
+                Sub(f)
+                    For Each r As DataGridViewRow In f.gridDoc.Rows
+                        listed.Add(CStr(r.Cells("FileName").Value))
+                    Next
+                    f.gridDoc.ChooseAllRows(True)
+                    f.btnMakeFile.PerformClick()
+                End Sub)
+                Run(main, "mnu211Pr_ARJ_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("ARJ32.EXE"))
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Архивный файл не сформирован."))
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathToFNS211PR_ARJ = kept(0)
+            Common.gPathToFNS211PR_KA_Secret = kept(1)
+        End Try
+        Assert.Equal({query & ".txt"}, listed.ToArray())
+        Assert.Equal(before, Rows(db.ConnectionString(), "PR211_ARJ_SELECT").Rows.Count)
+        Assert.Equal("", Rows(db.ConnectionString(), "PR211_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("ES_ID").ToString() = CStr(esId))("ARJ_ID").ToString())
+    End Sub
+
+    ' 14.16 172-У: Формирование архивных файлов: the signed messages of the folder are listed with their signatures;
+    ' the archiver (ARJ32.EXE) is not shipped, so building stops at the program's own message and nothing is
+    ' registered.
+    <Fact>
+    Public Sub GasArchives_StopAtTheMissingArchiver()
+        ReadBCCASSET()
+        Dim kaDir = NewFolder("ka172_"), arjDir = NewFolder("arj172_"), protocols = NewFolder("prot_")
+        Dim message = "VBK2406" & (Date.Now.Ticks Mod 9000 + 1000) & "_1000_0000_1_1_1000_0000.xml"
+        File.WriteAllText(Path.Combine(kaDir, message), "<TRANSPORT/>")
+        File.WriteAllText(Path.Combine(kaDir, message & "." & [GLOBAL].gExpUKEP), "signature")
+        Dim before = Rows(db.ConnectionString(), "U172_ES_SELECT").Rows.Count
+        Dim main = MainWindow()
+        Dim kept = {Common.gPathToES172U_ARJ, Common.gPathToES172U_KA_Secret, Common.gPathProtokol}
+        Common.gPathToES172U_ARJ = arjDir
+        Common.gPathToES172U_KA_Secret = kaDir
+        Common.gPathProtokol = protocols
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm172U_ES_ARJ)(
+                Sub(f)
+                    f.cmbFIO.Text = "Иванова"
+                    f.tbDOLGNOST.Text = "Экономист"
+                    f.tbTELEFON.Text = "100"
+                    f.btnMakeFile.PerformClick()
+                End Sub)
+                Run(main, "mnu172U_ES_Arj_Click")
+                Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("УКЭП"))
+                Assert.Contains(answers.Texts, Function(t) t.Contains("ARJ32.EXE"))
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Архивный файл не сформирован."))
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathToES172U_ARJ = kept(0)
+            Common.gPathToES172U_KA_Secret = kept(1)
+            Common.gPathProtokol = kept(2)
+        End Try
+        Assert.Empty(Directory.GetFiles(arjDir))
+        Assert.Equal(before, Rows(db.ConnectionString(), "U172_ES_SELECT").Rows.Count)
+    End Sub
+
+End Class
