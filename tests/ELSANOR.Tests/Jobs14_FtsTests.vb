@@ -691,4 +691,49 @@ Public Class Jobs14_FtsTests
         Assert.Equal(before, Rows(db.ConnectionString(), "U172_ES_SELECT").Rows.Count)
     End Sub
 
+    ' 14.11 211-П: Формирование электронных сообщений: a query to the FNS about the client's account abroad is written
+    ' into the folder and registered.
+    <Fact>
+    Public Sub FnsQueries_AreWrittenAndRegistered()
+        ReadBCCASSET()
+        Dim oldKpp = SetBankField("KPP", "770101001")
+        Dim zapDir = NewFolder("zap211_")
+        Dim tag = Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim client = "ООО «Счёт " & tag & "»"
+        Dim resident = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", client, "@NAMER_FOR_LIST", client)
+        Dim account = "DE" & tag & "0440532013000"
+        Dim schet = Insert(db.ConnectionString(), "ZARUBEZH_SCHET_INSERT", "@SCHET_ID", "@RESIDENT_ID", resident, "@NAMER", client, "@INN", "7701234567",
+                           "@OGRN", "1027700000000", "@N_SCHET", account, "@KODS", "276", "@NAMEB", "Deutsche Bank AG", "@SWIFT", "DEUTDEFFXXX",
+                           "@D_OPEN", #1/15/2024#, "@IS_ES", 2)
+        Dim main = MainWindow()
+        Dim kept = Common.gPathToFNS211PR
+        Common.gPathToFNS211PR = zapDir
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm211PR)(
+                Sub(f)
+                    f.cmbResidents.SelectedIndex = f.cmbResidents.Items.IndexOf(client)
+                    f.btnSelect.PerformClick()
+                    f.gridDoc.ChooseAllRows(True)
+                    f.cmbFIO.Text = "Иванова"
+                    f.tbDolzh.Text = "Экономист"
+                    f.tbTelefon.Text = "100"
+                    f.btnMakeZapros.PerformClick()
+                End Sub)
+                Run(main, "mnu211Pr_ES_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Сформированы электронные сообщения"))
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathToFNS211PR = kept
+            SetBankField("KPP", oldKpp)
+        End Try
+        Dim query = Rows(db.ConnectionString(), "PR211_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("SCHET_ID").ToString() = CStr(schet))
+        Dim written = File.ReadAllText(Path.Combine(zapDir, query("ES_FILENAME").ToString() & ".txt"), Text.Encoding.GetEncoding(866))
+        Assert.Contains("ТипИнф:ЗАПРОСБАНКА" & vbCrLf, written)
+        Assert.Contains("НомЗапр:" & query("ES_YEAR").ToString() & "_" & query("ES_ID").ToString() & vbCrLf, written)
+        Assert.Contains("ИНННП:7701234567" & vbCrLf, written)
+        Assert.Contains("НомСч:" & account & vbCrLf, written)
+        Assert.Contains("КОДИБ:DEUTDEFF" & vbCrLf, written)
+    End Sub
+
 End Class
