@@ -87,6 +87,7 @@ Public Class SqlStore
             Dim res As New CallResult()
             If CallFunction(name, args, res) Then Return res
             If name = "DOCUMENTS_CLOSE_OPEN" Then Return CloseOpenDocuments(args)
+            If name.EndsWith("_SAVE_VALUE") Then Return SaveValue(name.Substring(0, name.Length - "_SAVE_VALUE".Length), args)
             Dim info As ProcInfo = Nothing
             procs.TryGetValue(name, info)
             If name.EndsWith("_DEF_NUM_F", StringComparison.OrdinalIgnoreCase) AndAlso info IsNot Nothing AndAlso info.Sets.Count > 0 AndAlso
@@ -110,6 +111,9 @@ Public Class SqlStore
             If tableName <> "" AndAlso Not tables.TryGetValue(tableName, t) Then t = New Table()
             Dim current As Dictionary(Of String, Object) = Nothing
             Dim newKey As Object = Nothing
+            Dim selected As List(Of Dictionary(Of String, Object)) = Nothing
+            ' The report forms' bank lists: BANKS_SELECT_WITH_MARK answers every bank marked, ..._WITHOUT_MARK none.
+            Dim mark As Object = If(name.EndsWith("_WITHOUT_MARK"), CObj(False), If(name.EndsWith("_WITH_MARK"), CObj(True), Nothing))
 
             Select Case verb
                 Case "SELECT", "SEL"
@@ -121,10 +125,11 @@ Public Class SqlStore
                     Dim rs As New ResultSet()
                     rs.Columns.AddRange(cols)
                     For Each r In rows
-                        rs.Rows.Add(cols.Select(Function(c) If(r.ContainsKey(c), Cell(r, c), If(info.Aliases.ContainsKey(c), Cell(r, info.Aliases(c)), Answer(c, Nothing, Nothing, Nothing, NoArgs)))).ToArray())
+                        rs.Rows.Add(cols.Select(Function(c) If(mark IsNot Nothing AndAlso c = "MARK", mark, If(r.ContainsKey(c), Cell(r, c), If(info.Aliases.ContainsKey(c), Cell(r, info.Aliases(c)), Answer(c, Nothing, Nothing, Nothing, NoArgs))))).ToArray())
                     Next
                     res.Sets.Add(rs)
                     current = rows.FirstOrDefault()
+                    selected = rows
                 Case "INSERT"
                     current = New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
                     For Each kv In passed
@@ -183,7 +188,14 @@ Public Class SqlStore
                 Dim cols = If(info.Sets(s).Count > 0, info.Sets(s), New List(Of String) From {"RC"})
                 Dim rs As New ResultSet()
                 rs.Columns.AddRange(cols)
-                rs.Rows.Add(cols.Select(Function(c) Answer(c, key, newKey, current, passed)).ToArray())
+                If selected IsNot Nothing AndAlso info.Table <> "" Then
+                    ' A procedure whose line names its table answers each set from the same rows (linked sets, row by row).
+                    For Each r In selected
+                        rs.Rows.Add(cols.Select(Function(c) Cell(r, c)).ToArray())
+                    Next
+                Else
+                    rs.Rows.Add(cols.Select(Function(c) Answer(c, key, newKey, current, passed)).ToArray())
+                End If
                 res.Sets.Add(rs)
             Next
             If res.Sets.Count = 0 Then
@@ -227,13 +239,21 @@ Public Class SqlStore
         Return DBNull.Value
     End Function
 
-    ''' <summary>A row matches when every passed parameter that is a column of the table has its value (NULL and '' match
-    ''' all). @UID names the user who asks (one user signs in here), not a filter.</summary>
+    ''' <summary>A row matches when every passed parameter that is a column of the table has its value (NULL, '' and an id
+    ''' of 0 match all; a list "*A*# *B*" any of its codes). @UID names the user who asks (one user signs in here), not a filter.</summary>
     Private Shared Function Matches(r As Dictionary(Of String, Object), passed As Dictionary(Of String, Object), t As Table) As Boolean
         For Each kv In passed
             If kv.Key.Equals("UID", StringComparison.OrdinalIgnoreCase) Then Continue For
             If TypeOf kv.Value Is DBNull OrElse kv.Value Is Nothing OrElse TdsType.ToText(kv.Value) = "" Then Continue For
             If Not t.Columns.Contains(kv.Key, StringComparer.OrdinalIgnoreCase) Then Continue For
+            ' An id of 0 is the report filters' «все» (keys start at 1): it matches all.
+            If kv.Key.EndsWith("_ID", StringComparison.OrdinalIgnoreCase) AndAlso Normal(kv.Value) = "0" Then Continue For
+            ' A list of codes as the selection forms pass it, "*A*# *B*": the row's value is one of them.
+            Dim text = TdsType.ToText(kv.Value).Trim()
+            If text.Length > 1 AndAlso text.StartsWith("*") AndAlso text.EndsWith("*") Then
+                If Not text.Split("#"c).Any(Function(c) Normal(c.Trim().Trim("*"c)) = Normal(Cell(r, kv.Key))) Then Return False
+                Continue For
+            End If
             If Normal(Cell(r, kv.Key)) <> Normal(kv.Value) Then Return False
         Next
         Return True
@@ -313,6 +333,38 @@ Public Class SqlStore
             AddColumn(t, "PR_CLOSE")
         Next
         Save()
+        Dim res As New CallResult()
+        Dim rs As New ResultSet()
+        rs.Columns.Add("RC")
+        rs.Rows.Add(New Object() {0})
+        res.Sets.Add(rs)
+        Return res
+    End Function
+
+    ''' <summary>*_SAVE_VALUE (the settings tables TUNER_0409XXX, TUNER_PS_BY_DATE): the row of the passed ids, UID and
+    ''' names gets the other passed values; without one, a row of all of them is added.</summary>
+    Private Function SaveValue(tableName As String, args As List(Of SqlArg)) As CallResult
+        Dim keysPassed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+        Dim values As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+        For Each a In args.Where(Function(x) Not x.Name.StartsWith("#") AndAlso Not IsStatus(x.Name))
+            Dim n = a.Name.ToUpperInvariant()
+            If n.EndsWith("_ID") OrElse n = "UID" OrElse n.EndsWith("NAME") Then keysPassed(a.Name) = a.Value Else values(a.Name) = a.Value
+        Next
+        Dim t As Table = Nothing
+        If Not tables.TryGetValue(tableName, t) Then t = New Table()
+        Dim row = t.Rows.FirstOrDefault(Function(r) keysPassed.All(Function(kv) Normal(Cell(r, kv.Key)) = Normal(kv.Value)))
+        If row Is Nothing Then
+            row = New Dictionary(Of String, Object)(keysPassed, StringComparer.OrdinalIgnoreCase)
+            For Each kv In values
+                row(kv.Key) = kv.Value
+            Next
+            AddRow(tableName, t, row)
+        Else
+            For Each kv In values
+                row(kv.Key) = kv.Value : AddColumn(t, kv.Key)
+            Next
+            Save()
+        End If
         Dim res As New CallResult()
         Dim rs As New ResultSet()
         rs.Columns.Add("RC")
