@@ -147,7 +147,7 @@ Public Class SqlStore
                     End If
                     ' PR211_INSERT: the query's file is named by the prefix passed and its number in six digits (the replies
                     ' and the archive builder read the number back there); its number of the day counts that day's queries.
-                    If name.Equals("PR211_INSERT", StringComparison.OrdinalIgnoreCase) AndAlso newKey IsNot Nothing AndAlso passed.ContainsKey("ES_D_CREATE") Then
+                    If name.Equals("PR211_INSERT", StringComparison.OrdinalIgnoreCase) AndAlso newKey IsNot Nothing AndAlso passed.ContainsKey("FILENAME") AndAlso passed.ContainsKey("ES_D_CREATE") Then
                         current("ES_FILENAME") = TdsType.ToText(passed("FILENAME")) & CInt(newKey).ToString("000000")
                         Dim day = TdsType.ToDate(passed("ES_D_CREATE")).Date
                         current("ES_NO_FOR_DAY") = 1 + t.Rows.Where(Function(r) Not TypeOf Cell(r, "ES_D_CREATE") Is DBNull AndAlso TdsType.ToDate(Cell(r, "ES_D_CREATE")).Date = day).Count()
