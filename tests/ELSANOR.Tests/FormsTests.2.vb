@@ -59,6 +59,7 @@ Partial Public Class FormsTests
     ' Violation card, button «...» at the norm: the list of norms offers the stored ones and hands the chosen one back.
     <Fact>
     Public Sub ListTypesViolations_HandsBackTheChosenNorm()
+        Dim norm As String
         Using con As New SqlConnection(db.ConnectionString())
             con.Open()
             Dim cmd As New SqlCommand("TYPES_VIOLATIONS_INSERT", con) With {.CommandType = CommandType.StoredProcedure}
@@ -66,12 +67,15 @@ Partial Public Class FormsTests
             cmd.Parameters.AddWithValue("@D_ACCEPT_AKT", New Date(2017, 8, 16))
             cmd.Parameters.AddWithValue("@N_PUNKT", "8.8")
             cmd.Parameters.AddWithValue("@NAME_REGULATORY_ACT", "Инструкция")
-            cmd.Parameters.AddWithValue("@VIOLATION_TYPE", "77")
-            cmd.ExecuteNonQuery()
+            cmd.Parameters.AddWithValue("@VIOLATION_TYPE", 0)
+            Using r = cmd.ExecuteReader()
+                r.Read()
+                norm = r("VIOLATION_TYPE").ToString.Trim
+            End Using
         End Using
-        Using frm As New Frm4498U_List_TYPES_VIOLATIONS("", "", "", "77", True)
+        Using frm As New Frm4498U_List_TYPES_VIOLATIONS("", "", "", norm, True)
             frm.Show()
-            Assert.Equal("77", frm.GridList.CurrentRow.Cells("VIOLATION_TYPE").Value.ToString.Trim)
+            Assert.Equal(norm, frm.GridList.CurrentRow.Cells("VIOLATION_TYPE").Value.ToString.Trim)
             frm.BtnSelect.PerformClick()
             Assert.True(frm.IsSelect)
             Assert.Equal("181-И", frm.pN_ACCEPT_AKT)
