@@ -32,7 +32,7 @@ Public Class Jobs01_04MoreTests
     <Fact>
     Public Sub GlobalSearch_FindsAClientByInnAndOpensIt()
         Dim inn = "78" & New Random().Next(10000000, 99999999)
-        Dim found = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Найденный»", "@NAMER_FOR_LIST", "ООО «Найденный»", "@INN", inn)
+        Dim found = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@TYPE", "U", "@NAMER", "ООО «Найденный»", "@NAMER_FOR_LIST", "ООО «Найденный»", "@INN", inn)
         Client("ООО «Другой»")
         Dim main = MainWindow()
         Try

@@ -23,7 +23,7 @@ Public Class Jobs10_ECopiesTests
     End Function
 
     Private Function Client(name As String) As Integer
-        Return Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name)
+        Return Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@TYPE", "U", "@NAMER", name, "@NAMER_FOR_LIST", name)
     End Function
 
     ''' <summary>An e-copy of the client's card stored in the database, as the edit form saves it.</summary>

@@ -14,7 +14,7 @@ Public Class Jobs15_ClientExchangeTests
     <Fact>
     Public Sub SendToClient_WritesTheExchangeFile()
         Dim inn = "77" & New Random().Next(10000000, 99999999)
-        Dim id = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Получатель»", "@NAMER_FOR_LIST", "ООО «Получатель»", "@INN", inn)
+        Dim id = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@TYPE", "U", "@NAMER", "ООО «Получатель»", "@NAMER_FOR_LIST", "ООО «Получатель»", "@INN", inn)
         Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", id, "@N_PS", "24010001/1481/0000/2/1")
         Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", id + 1000, "@N_PS", "24010002/1481/0000/2/1")
         Dim folder = Path.Combine(Path.GetTempPath(), "selnezo_" & Guid.NewGuid().ToString("N"))
@@ -55,7 +55,7 @@ Public Class Jobs15_ClientExchangeTests
     <Fact>
     Public Sub ReceiveFromClient_ReadsTheClientsFile()
         Dim inn = "77" & New Random().Next(10000000, 99999999)
-        Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Участник ВЭД»", "@NAMER_FOR_LIST", "ООО «Участник ВЭД»", "@INN", inn)
+        Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@TYPE", "U", "@NAMER", "ООО «Участник ВЭД»", "@NAMER_FOR_LIST", "ООО «Участник ВЭД»", "@INN", inn)
         Dim main = MainWindow()
         Dim xml = Path.Combine(Path.GetTempPath(), "client_" & Guid.NewGuid().ToString("N") & ".oub")
         Dim sent As New DataSet("SELNEZO") With {.Namespace = gBankRegNumber & inn}
