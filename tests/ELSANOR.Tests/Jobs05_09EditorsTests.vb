@@ -363,6 +363,59 @@ Public Class Jobs05_09EditorsTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' What the report viewer shows after a list window's «Просмотр», the print settings read as the program's start
+    ''' reads them (the viewers it opened are closed).
+    ''' </summary>
+    Private Shared Function Viewed(jobs As DocumentJobs, view As System.Action) As String
+        ReadBCCASSET()
+        Try
+            jobs.Answering(view)
+            Dim viewer = DirectCast(GetType(FrmReportViewer).GetField("Viewer", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), Control)
+            Return If(viewer.Controls.Count = 0, "", viewer.Controls(0).Text)
+        Finally
+            For Each f In Application.OpenForms.OfType(Of FrmReportViewer).ToList()
+                f.Dispose()
+            Next
+        End Try
+    End Function
+
+    <Fact>
+    Public Sub ViewContract_ShowsItsMainInformationReport() ' 5.10
+        Using jobs As New DocumentJobs(db)
+            Contract(jobs, Partner(jobs))
+            Dim frm = jobs.Open(Of FrmMDI_DOGOVOR)(MDI.MDIForm.Dogovor)
+            Dim text = Viewed(jobs, Sub() frm.View())
+            Assert.Empty(jobs.Messages)
+            Assert.Contains("DOGOVOR_REPORT", text)
+            Assert.Contains("К-1", text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ViewCurrencyOperationCertificate_ShowsItsReport() ' 8.7
+        Using jobs As New DocumentJobs(db)
+            Operation(jobs)
+            Dim frm = jobs.Open(Of FrmMDI_VO)(MDI.MDIForm.VO)
+            Dim text = Viewed(jobs, Sub() frm.View())
+            Assert.Empty(jobs.Messages)
+            Assert.Contains("SPR_VAL_OPR", text)
+            Assert.Contains("10100", text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ViewConfirmingDocumentsCertificate_ShowsItsReport() ' 9.9
+        Using jobs As New DocumentJobs(db)
+            Document(jobs, Registered(jobs))
+            Dim frm = jobs.Open(Of FrmMDI_SPD)(MDI.MDIForm.SPD)
+            Dim text = Viewed(jobs, Sub() frm.View())
+            Assert.Empty(jobs.Messages)
+            Assert.Contains("SPR_CONFIRM", text)
+            Assert.Contains("А-1", text)
+        End Using
+    End Sub
+
     ' The list of violated norms, as the UK card opens it when the check flags norms (FrmUK_Contract.10.vb:279): the
     ' flagged points come up enabled and ticked (chk*_EnabledChanged), the others stay off; «Включить» writes the
     ' ticks back to the card's flags and answers OK, and refuses when nothing is ticked.
