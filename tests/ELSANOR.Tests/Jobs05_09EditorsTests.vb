@@ -393,6 +393,52 @@ Public Class Jobs05_09EditorsTests
     End Sub
 
     <Fact>
+    Public Sub ContractSaldo_ShowsTheSaldoReport() ' 5.9
+        Using jobs As New DocumentJobs(db)
+            Contract(jobs, Partner(jobs))
+            Dim frm = jobs.Open(Of FrmMDI_DOGOVOR)(MDI.MDIForm.Dogovor)
+            Dim text = Viewed(jobs, Sub() frm.ReportSaldoZadol())
+            Assert.Empty(jobs.Messages)
+            Assert.Contains("DOGOVOR_SALDO", text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ViewBankControlStatement_ShowsTheVBKOfTheUK() ' 6.10
+        Using jobs As New DocumentJobs(db)
+            Registered(jobs)
+            Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+            Dim text = Viewed(jobs, Sub() frm.ViewVBK())
+            Assert.True(jobs.Messages.Count = 0, String.Join(" | ", jobs.Messages))
+            Assert.Contains("VBK_CONTRACT_181I", text)
+            Assert.Contains("24020001/1481/0000/1/1", text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ViewVBKSectionI_ShowsTheRegistrationInformation() ' 6.11
+        Using jobs As New DocumentJobs(db)
+            Registered(jobs)
+            Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+            Dim text = Viewed(jobs, Sub() frm.ViewVBK_R1())
+            Assert.True(jobs.Messages.Count = 0, String.Join(" | ", jobs.Messages))
+            Assert.Contains("VBK_CONTRACT_181I", text)
+            Assert.Contains("24020001/1481/0000/1/1", text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub UKMainInformation_ShowsItsReport() ' 6.12
+        Using jobs As New DocumentJobs(db)
+            Registered(jobs)
+            Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+            Dim text = Viewed(jobs, Sub() frm.ViewReportMain())
+            Assert.True(jobs.Messages.Count = 0, String.Join(" | ", jobs.Messages))
+            Assert.Contains("PS_REPORT", text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ViewCurrencyOperationCertificate_ShowsItsReport() ' 8.7
         Using jobs As New DocumentJobs(db)
             Operation(jobs)
