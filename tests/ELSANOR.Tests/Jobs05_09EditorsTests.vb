@@ -428,6 +428,39 @@ Public Class Jobs05_09EditorsTests
     End Sub
 
     <Fact>
+    Public Sub MakeXMLOfSectionI_WritesTheFileIntoTheChosenFolder() ' 6.13
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "xml_" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        Try
+            Using jobs As New DocumentJobs(db)
+                Dim ps = Registered(jobs)
+                ' The counterparty and the registration record of the UK, as its card saves them.
+                jobs.Insert("IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", ps, "@NAMEP", "Lieferant GmbH", "@KODS", "276", "@NAMES", "ГЕРМАНИЯ")
+                jobs.Insert("PS_PEREVOD_INSERT", "@PEREVOD_ID", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", ps, "@NPP", 1, "@REGNB", "1000/0000", "@D_OFORM_PEREVOD", New Date(2024, 2, 1))
+                ReadBCCASSET()
+                Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+                Dim name As String = Nothing
+                Using answers As New ModalAnswers()
+                    answers.Answer(Of FrmMakeXMLFile)(
+                        Sub(f)
+                            name = f.tbNameXMLFile.Text
+                            f.tbPathXMLFile.Text = folder
+                            f.btnMakeXMLFile.PerformClick()
+                        End Sub)
+                    frm.MakeXML(True)
+                    Assert.True(answers.Texts.Count = 1, String.Join(" | ", answers.Texts))
+                    Assert.Contains("Формирование XML-файла выполнено.", answers.Texts(0))
+                End Using
+                Assert.StartsWith("PS24020001_1481_0000_1_1_", name)
+                Dim xml = IO.File.ReadAllText(IO.Path.Combine(folder, name), Text.Encoding.GetEncoding(1251))
+                Assert.Contains("Lieferant GmbH", xml)
+            End Using
+        Finally
+            IO.Directory.Delete(folder, True)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub UKMainInformation_ShowsItsReport() ' 6.12
         Using jobs As New DocumentJobs(db)
             Registered(jobs)
