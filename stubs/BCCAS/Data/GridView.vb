@@ -149,7 +149,8 @@ Namespace BCCAS.Data
                 _chosen.Clear()
                 AutoGenerateColumns = Columns.Count = 0
                 If table IsNot Nothing AndAlso Not String.IsNullOrEmpty(_filter) Then table.DefaultView.RowFilter = _filter
-                DataSource = table
+                ' Bound through a BindingSource, as the callers that export the grid's rows read it.
+                DataSource = If(table Is Nothing, Nothing, New BindingSource(table, ""))
                 If sortColumn IsNot Nothing AndAlso sortColumn.DataGridView Is Me AndAlso table IsNot Nothing AndAlso
                    table.Columns.Contains(sortColumn.DataPropertyName) Then Sort(sortColumn, sortDirection)
 
@@ -415,6 +416,8 @@ Namespace BCCAS.Data
 
 #Region "Drawing and the user's actions"
 
+        Private coloring As Boolean
+
         Protected Overrides Sub OnCellFormatting(e As DataGridViewCellFormattingEventArgs)
             If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 Then
                 Dim column As GridViewTextBoxColumn = TryCast(Columns(e.ColumnIndex), GridViewTextBoxColumn)
@@ -426,9 +429,27 @@ Namespace BCCAS.Data
                         e.FormattingApplied = True
                     End If
                 End If
-                If GetRowColor IsNot Nothing Then
-                    Dim color As Color = GetRowColor(e.RowIndex)
-                    If Not color.IsEmpty Then e.CellStyle.BackColor = color
+                ' An image column bound to a flag (PR_CLOSE '*', D_LOAD, a bit) shows its image while the flag is set.
+                Dim imageColumn As GridViewImageColumn = TryCast(Columns(e.ColumnIndex), GridViewImageColumn)
+                If imageColumn IsNot Nothing AndAlso Not TypeOf e.Value Is Image Then
+                    Dim isSet As Boolean = e.Value IsNot Nothing AndAlso Not IsDBNull(e.Value) AndAlso e.Value.ToString().Trim() <> "" AndAlso Not e.Value.Equals(False)
+                    e.Value = If(isSet, imageColumn.Image, Nothing)
+                    e.FormattingApplied = True
+                ElseIf TypeOf Columns(e.ColumnIndex) Is DataGridViewImageColumn AndAlso IsDBNull(e.Value) Then
+                    ' Another image cell without a value shows no image (Mono's own formatting throws on DBNull).
+                    e.Value = Nothing
+                    e.FormattingApplied = True
+                End If
+                ' The row's text colour (the legend's). The colour rule may read a cell's FormattedValue, which formats again:
+                ' that inner pass takes no colour.
+                If GetRowColor IsNot Nothing AndAlso Not coloring Then
+                    coloring = True
+                    Try
+                        Dim color As Color = GetRowColor(e.RowIndex)
+                        If Not color.IsEmpty Then e.CellStyle.ForeColor = color
+                    Finally
+                        coloring = False
+                    End Try
                 End If
                 If IsChosenRow(e.RowIndex) Then
                     e.CellStyle.BackColor = ChosenBackColor

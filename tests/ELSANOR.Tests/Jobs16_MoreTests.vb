@@ -1,0 +1,158 @@
+' Group 16 of notes/jobs.md, the jobs Jobs16_ServiceTests.vb leaves: the Service menu's mass operations,
+' transfers, loading, stream printing and distribution, through the main window's own menu handlers.
+
+<Collection("Database")>
+Public Class Jobs16_MoreTests
+    Private ReadOnly db As DatabaseFixture
+
+    Public Sub New(db As DatabaseFixture)
+        Me.db = db
+    End Sub
+
+    Private Function NewClient(prefix As String) As Tuple(Of Integer, String)
+        Dim name = "ООО «" & prefix & " " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
+        Return Tuple.Create(Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@TYPE", "U"), name)
+    End Function
+
+    Private Function NewUk(client As Integer, nPS As String) As Integer
+        Return Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", nPS, "@D_PS", New Date(2026, 2, 1))
+    End Function
+
+    Private Function UkRow(id As Integer) As DataRow
+        Return Rows(db.ConnectionString(), "UK_SELECT", "@PS_ID", id).Rows(0)
+    End Function
+
+    ' 16.7 Mass recommendation for ESVT/ESKR (4512-У): the chosen UK gets the recommendation date, the other none.
+    <Fact>
+    Public Sub MassRecommendation4512U_DatesTheChosenUk()
+        Dim client = NewClient("Рекомендация")
+        Dim chosen = NewUk(client.Item1, "16070001/1481/0000/2/1")
+        Dim kept = NewUk(client.Item1, "16070002/1481/0000/2/1")
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmMassRecommendtoTransfer4512U)(
+                    Sub(f)
+                        f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(client.Item2)
+                        f.GridUK.ChooseRow(f.GridUK.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PS_ID").Value) = chosen).Index, True)
+                        f.tbPRIM_REC_SEND.Text = "по запросу"
+                        Run(f, "btnRecommend_Click")
+                    End Sub)
+                Run(main, "mnuMassRecommendtoTransfer4512U_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Успешно рекомендованы к передаче 1 из 1 УК"))
+            End Using
+            Assert.Equal(gBaseDate.Date, CDate(UkRow(chosen)("D_REC_SEND_FTS")).Date)
+            Assert.Equal("по запросу", UkRow(chosen)("PRIM_REC_SEND_FTS"))
+            Assert.False(UkRow(kept).Table.Columns.Contains("D_REC_SEND_FTS") AndAlso Not IsDBNull(UkRow(kept)("D_REC_SEND_FTS")))
+        Finally
+            CloseMainWindow()
+        End Try
+    End Sub
+    ''' <summary>A client's export contract with a PD of 300 USD and a payment of 500 USD under it.</summary>
+    Private Function NewContractWithPdAndPayment(prefix As String, ByRef name As String) As Integer()
+        Dim client = NewClient(prefix)
+        Dim dog = Insert(db.ConnectionString(), "DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", client.Item1, "@DOG_NPP", 1, "@VID_KONTR", "1",
+                         "@N_KONTR", "И-" & client.Item1, "@D_KONTR", New Date(2026, 1, 10))
+        Dim pd = Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@PD_ID", "@RESIDENT_ID", client.Item1, "@DOG_ID", dog, "@DOG_NPP", 1,
+                        "@N_GTD", "10000000/010226/0000001", "@KODD", "01_3", "@D_DOC", New Date(2026, 2, 1), "@VALK", "840", "@SUMK", 300D)
+        Dim paid = Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client.Item1, "@DOG_ID", dog,
+                          "@D_REFER", New Date(2026, 1, 20), "@VALK", "840", "@SUMK", 500D)
+        name = client.Item2
+        Return {client.Item1, pd, paid}
+    End Function
+
+    ' 16.24 Distribution of a PD over payments: «Распределить» by hand puts 100 of the client's payment onto the PD;
+    ' the payment then stands among those distributed onto it, with that sum and its remainder.
+    <Fact>
+    Public Sub DistributePd_PutsPartOfAPaymentOnThePd()
+        Dim main = MainWindow()
+        Try
+            Dim name As String = Nothing
+            Dim ids = NewContractWithPdAndPayment("Распределение", name)
+            Dim distributed As DataGridViewRow = Nothing
+            Using answers = New ModalAnswers()
+                answers.Answer(Of FrmRaspSpr_Confirm)(
+                    Sub(f)
+                        f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(name)
+                        f.gridPD.CurrentCell = f.gridPD.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PD_ID").Value) = ids(1)).Cells("PD_ID")
+                        Run(f, "btnRasp_Click")
+                    End Sub)
+                answers.Answer(Of FrmRaspSPR_CONFIRMOplata)(
+                    Sub(f)
+                        f.gridHandN.CurrentCell = f.gridHandN.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("HN_OPL_ID").Value) = ids(2)).Cells("HN_OPL_ID")
+                        f.TxtSumRasp.Text = "100,00"
+                        Run(f, "btnHandRasp_Click")
+                        distributed = f.gridHand.Rows.Cast(Of DataGridViewRow).Single()
+                    End Sub)
+                Run(main, "mnuRaspredPD_Click")
+                Assert.Equal({"Распределение ПД на Платежи: Распределение выполнено успешно. OK"}, answers.Texts)
+            End Using
+            Assert.Equal(ids(2), CInt(distributed.Cells("H_OPL_ID").Value))
+            Assert.Equal(100D, CDec(distributed.Cells("H_SUM_RASPR_THIS_PD").Value))
+            Assert.Equal(400D, CDec(distributed.Cells("H_SUM_OST").Value))
+        Finally
+            CloseMainWindow()
+        End Try
+    End Sub
+    ' 16.26 Mass cancellation of the distribution for one client: that client's PD lose the payments distributed
+    ' onto them, another client's distribution stays.
+    <Fact>
+    Public Sub MassCancelDistribution_DropsTheClientsDistributionOnly()
+        Dim name As String = Nothing, otherName As String = Nothing
+        Dim ids = NewContractWithPdAndPayment("Отмена", name)
+        Dim others = NewContractWithPdAndPayment("Отмена", otherName)
+        For Each d In {ids, others}
+            Rows(db.ConnectionString(), "OPLATA_SPR_CONFIRM_RASPRED", "@RESIDENT_ID", d(0), "@OPL_ID", d(2), "@PD_ID", d(1), "@SUMK", 100D, "@RC", 0)
+        Next
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers()
+                answers.Answer(Of FrmCancelRaspredAll)(
+                    Sub(f)
+                        f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(name)
+                        Run(f, "btnRun_Click")
+                    End Sub)
+                Run(main, "mnuCancelRaspredAll_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Массовая отмена распределения ПД на Платежи завершена"))
+            End Using
+            Assert.Empty(Rows(db.ConnectionString(), "OPLATA_SELECT_RASPRED", "@RESIDENT_ID", ids(0), "@PD_ID", ids(1)).Rows)
+            Assert.Equal(others(2), CInt(Rows(db.ConnectionString(), "OPLATA_SELECT_RASPRED", "@RESIDENT_ID", others(0), "@PD_ID", others(1)).Rows.Cast(Of DataRow).Single()("OPL_ID")))
+        Finally
+            CloseMainWindow()
+        End Try
+    End Sub
+    ' 16.20 Stream printing of certificates to files: the client's chosen SVO is exported as a PDF named after the
+    ' client's INN, the date it was presented and its number into the chosen folder.
+    <Fact>
+    Public Sub StreamPrintCertificates_ExportsTheChosenSvoToAFile()
+        Dim name = "ООО «Справки " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@NAMER_S", name,
+                            "@INN", "7701000020", "@TYPE", "U")
+        Insert(db.ConnectionString(), "SPR_VAL_OPR_INSERT", "@VO_ID", "@RESIDENT_ID", client, "@SPR_ID", 7, "@PRIZ_138", "2", "@N_UVED", "1",
+               "@D_SPR", New Date(2026, 3, 5), "@D_PRED", New Date(2026, 3, 6), "@NPP", 1, "@DIRECTION", "1", "@KODOP", "10100", "@VALP", "840", "@SUMP", 10D)
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "svo_" & Guid.NewGuid().ToString("N"))
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmStreamPrintSPR_138I)(
+                    Sub(f)
+                        f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(name)
+                        f.chkSPR_First.Checked = True
+                        f.BtnFilter.PerformClick()
+                        f.gridSPR.ChooseRow(f.gridSPR.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("SPR_ID").Value) = 7).Index, True)
+                        f.ChkPrintToFile.Checked = True
+                        f.tbPathToFile.Text = folder
+                        f.chkCreateDirectory.Checked = False
+                        f.RadiobtnPDF.Checked = True
+                        f.btnPrint.PerformClick()
+                    End Sub)
+                Run(main, "mnuStreamingPrintSPD_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Потоковая печать документов выполнена"))
+            End Using
+            Assert.True(IO.File.Exists(IO.Path.Combine(folder, "SVO_7701000020_20260306_7.pdf")), String.Join(", ", IO.Directory.GetFiles(folder)))
+        Finally
+            CloseMainWindow()
+            If IO.Directory.Exists(folder) Then IO.Directory.Delete(folder, True)
+        End Try
+    End Sub
+End Class
