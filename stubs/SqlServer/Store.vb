@@ -21,6 +21,8 @@ Public Class SqlStore
         Public Table As String
         Public Key As String
         Public Sets As New List(Of List(Of String))
+        ''' <summary>Result columns given as NAME=COLUMN: the column of the table the name answers.</summary>
+        Public Aliases As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
     End Class
 
     Private Class Table
@@ -45,7 +47,10 @@ Public Class SqlStore
             Dim p As New ProcInfo With {.Table = f(1), .Key = f(2)}
             If f.Length > 3 AndAlso f(3) <> "" Then
                 For Each part In f(3).Split("|"c)
-                    p.Sets.Add(part.Split(","c).Where(Function(x) x <> "").ToList())
+                    p.Sets.Add(part.Split(","c).Where(Function(x) x <> "").Select(Function(x) x.Split("="c)(0)).ToList())
+                    For Each spec In part.Split(","c).Where(Function(x) x.Contains("="))
+                        p.Aliases(spec.Split("="c)(0)) = spec.Split("="c)(1)
+                    Next
                 Next
             End If
             procs(f(0)) = p
@@ -86,10 +91,15 @@ Public Class SqlStore
             If name = "PS_SELECT_DOUBLE" Then Return DoubleContracts()
             Dim info As ProcInfo = Nothing
             procs.TryGetValue(name, info)
+            If name.EndsWith("_DEF_NUM_F", StringComparison.OrdinalIgnoreCase) AndAlso info IsNot Nothing AndAlso info.Sets.Count > 0 AndAlso
+               info.Sets(0).Contains("NUM_F") Then Return NextFileNumber(name.Substring(0, name.Length - "_DEF_NUM_F".Length), args)
             If info Is Nothing Then info = New ProcInfo With {.Table = ""}
             Dim sv = Split(name)
             Dim tableName = If(info.Table <> "", info.Table, sv.Item1)
             Dim verb = sv.Item2
+            ' *_DEF_NPP (and *_DEF_NPP_BY_...): the next number among the rows of the entity before it.
+            Dim numberAt = name.IndexOf("_DEF_NPP", StringComparison.OrdinalIgnoreCase)
+            If numberAt > 0 Then tableName = name.Substring(0, numberAt) : verb = "DEF"
             ' A name without a verb whose line names a table (the schema queries) reads that table.
             If verb = "" AndAlso info.Table <> "" Then verb = "SELECT"
             Dim passed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
@@ -115,7 +125,7 @@ Public Class SqlStore
                     Dim rs As New ResultSet()
                     rs.Columns.AddRange(cols)
                     For Each r In rows
-                        rs.Rows.Add(cols.Select(Function(c) If(r.ContainsKey(c), Cell(r, c), Answer(c, Nothing, Nothing, Nothing, NoArgs))).ToArray())
+                        rs.Rows.Add(cols.Select(Function(c) If(r.ContainsKey(c), Cell(r, c), If(info.Aliases.ContainsKey(c), Cell(r, info.Aliases(c)), Answer(c, Nothing, Nothing, Nothing, NoArgs)))).ToArray())
                     Next
                     res.Sets.Add(rs)
                     current = rows.FirstOrDefault()
@@ -135,6 +145,14 @@ Public Class SqlStore
                         current(key) = newKey
                     End If
                     AddRow(tableName, t, current)
+                Case "DEF"
+                    ' *_DEF_NPP: the next number (NPP) after the highest of the rows matching the passed client.
+                    Dim last = t.Rows.Where(Function(r) Matches(r, passed, t)).Select(Function(r) Normal(Cell(r, "NPP"))).
+                        Select(Function(v) If(Decimal.TryParse(v, NumberStyles.Float, CultureInfo.InvariantCulture, Nothing), Decimal.Parse(v, CultureInfo.InvariantCulture), 0D)).DefaultIfEmpty(0D).Max()
+                    Dim rs As New ResultSet()
+                    rs.Columns.Add("NPP")
+                    rs.Rows.Add(New Object() {CInt(Math.Floor(last)) + 1})
+                    res.Sets.Add(rs)
                 Case "UPDATE", "SET", "DELETE", "CLOSE", "AUTHORISE"
                     Dim rows = t.Rows.Where(Function(r) IsKeyRow(r, passed, key)).ToList()
                     For Each r In rows
@@ -157,7 +175,7 @@ Public Class SqlStore
             End Select
 
             ' Every other result set, and every set of the other verbs, is one row of the status answer.
-            Dim firstExtra = If(verb = "SELECT" OrElse verb = "SEL", 1, 0)
+            Dim firstExtra = If(verb = "SELECT" OrElse verb = "SEL" OrElse verb = "DEF", 1, 0)
             For s = firstExtra To info.Sets.Count - 1
                 Dim cols = If(info.Sets(s).Count > 0, info.Sets(s), New List(Of String) From {"RC"})
                 Dim rs As New ResultSet()
@@ -256,6 +274,25 @@ Public Class SqlStore
         tables(name) = t
         Save()
     End Sub
+
+    ''' <summary>*_DEF_NUM_F: the next free number of the day's files (NUM_F), one above those of the table's rows of that DATE_F.</summary>
+    Private Function NextFileNumber(table As String, args As List(Of SqlArg)) As CallResult
+        Dim day = args.FirstOrDefault(Function(a) a.Name.Equals("DATE_F", StringComparison.OrdinalIgnoreCase))
+        Dim t As Table = Nothing
+        Dim max = 0
+        If tables.TryGetValue(table, t) Then
+            For Each r In t.Rows.Where(Function(x) day Is Nothing OrElse Normal(Cell(x, "DATE_F")) = Normal(day.Value))
+                Dim n As Integer
+                If Integer.TryParse(TdsType.ToText(Cell(r, "NUM_F")), n) Then max = Math.Max(max, n)
+            Next
+        End If
+        Dim res As New CallResult()
+        Dim rs As New ResultSet()
+        rs.Columns.Add("NUM_F")
+        rs.Rows.Add(New Object() {max + 1})
+        res.Sets.Add(rs)
+        Return res
+    End Function
 
     ''' <summary>DOCUMENTS_CLOSE_OPEN: every document table flagged 1 (@DOGOVOR, @PS, @OPLATA, ...) gets PR_CLOSE
     ''' ('*' passed, else NULL) on the rows of the given client, of all clients when none is given.</summary>

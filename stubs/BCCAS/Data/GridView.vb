@@ -149,7 +149,8 @@ Namespace BCCAS.Data
                 _chosen.Clear()
                 AutoGenerateColumns = Columns.Count = 0
                 If table IsNot Nothing AndAlso Not String.IsNullOrEmpty(_filter) Then table.DefaultView.RowFilter = _filter
-                DataSource = table
+                ' Bound through a BindingSource, as the callers that export the grid's rows read it.
+                DataSource = If(table Is Nothing, Nothing, New BindingSource(table, ""))
                 If sortColumn IsNot Nothing AndAlso sortColumn.DataGridView Is Me AndAlso table IsNot Nothing AndAlso
                    table.Columns.Contains(sortColumn.DataPropertyName) Then Sort(sortColumn, sortDirection)
 
@@ -415,7 +416,7 @@ Namespace BCCAS.Data
 
 #Region "Drawing and the user's actions"
 
-        Private _coloring As Boolean
+        Private coloring As Boolean
 
         Protected Overrides Sub OnCellFormatting(e As DataGridViewCellFormattingEventArgs)
             If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 Then
@@ -433,14 +434,14 @@ Namespace BCCAS.Data
                     e.Value = Nothing
                     e.FormattingApplied = True
                 End If
-                ' The row's text colour (the legend's); the caller reads other cells of the row, whose formatting comes back here.
-                If GetRowColor IsNot Nothing AndAlso Not _coloring Then
-                    _coloring = True
+                ' The row's text colour (the legend's). The colour rule may read a cell's FormattedValue, which formats again: that inner pass takes no colour.
+                If GetRowColor IsNot Nothing AndAlso Not coloring Then
+                    coloring = True
                     Try
                         Dim color As Color = GetRowColor(e.RowIndex)
                         If Not color.IsEmpty Then e.CellStyle.ForeColor = color
                     Finally
-                        _coloring = False
+                        coloring = False
                     End Try
                 End If
                 If IsChosenRow(e.RowIndex) Then
