@@ -87,7 +87,6 @@ Public Class SqlStore
             Dim res As New CallResult()
             If CallFunction(name, args, res) Then Return res
             If name = "DOCUMENTS_CLOSE_OPEN" Then Return CloseOpenDocuments(args)
-            If name.EndsWith("_DEF_NUM_F") Then Return NextFileNumber(name.Substring(0, name.Length - "_DEF_NUM_F".Length), args)
             If name = "PS_SELECT_DOUBLE" Then Return DoubleContracts()
             Dim info As ProcInfo = Nothing
             procs.TryGetValue(name, info)
@@ -330,25 +329,6 @@ Public Class SqlStore
         Next
         If rs.Columns.Count = 0 Then rs.Columns.Add("N_PS")
         Dim res As New CallResult()
-        res.Sets.Add(rs)
-        Return res
-    End Function
-
-    ''' <summary>*_DEF_NUM_F: the next free number of an archive file (NUM_F) among the archives of the passed day.</summary>
-    Private Function NextFileNumber(entity As String, args As List(Of SqlArg)) As CallResult
-        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
-        Dim t As Table = Nothing
-        Dim last = 0L
-        If tables.TryGetValue(entity, t) Then
-            For Each r In t.Rows.Where(Function(x) Matches(x, passed, t))
-                Dim n As Long
-                If Long.TryParse(Normal(Cell(r, "NUM_F")), n) Then last = Math.Max(last, n)
-            Next
-        End If
-        Dim res As New CallResult()
-        Dim rs As New ResultSet()
-        rs.Columns.Add("NUM_F")
-        rs.Rows.Add(New Object() {CInt(last + 1)})
         res.Sets.Add(rs)
         Return res
     End Function
