@@ -136,7 +136,7 @@ Partial Module VK
                 ' VB And does not short-circuit, so NAMER_S.ToString runs even when the value is
                 ' null. DBNull gives an empty string there, so the call does not throw. Type "U"
                 ' rows show the short name when it is non-empty, and every other row shows NAMER.
-                If (DS.Tables(0).Rows(Index)("TYPE") = "U") And _
+                If (DS.Tables(0).Rows(Index)("TYPE").ToString = "U") And _
                                     (Not Convert.IsDBNull(DS.Tables(0).Rows(Index)("NAMER_S"))) And _
                                     (DS.Tables(0).Rows(Index)("NAMER_S").ToString.Trim.Length > 0) Then
 
