@@ -423,4 +423,35 @@ Public Class Jobs13_CbExchangeTests
         Assert.DoesNotContain(Rows(db.ConnectionString(), "U4498_ARHOS_SELECT").Rows.Cast(Of DataRow), Function(r) CInt(r("ARJ_ID")) = id)
     End Sub
 
+    ' 13.4 (receipts) 4512-У → ЭСВТ → Приём квитанций о принятии (непринятии) ЭСВТ: the CB's receipt that one message
+    ' was not accepted marks that message with the receipt stored. (13.8, 13.12, 13.16, 13.32, 13.36 likewise.)
+    <Fact>
+    Public Sub EsvtReceipt_MarksTheMessageNotAccepted()
+        ReadBCCASSET()
+        Dim nPs = (New Random().Next(10000000, 99999999)).ToString() & "/1000/0000/1/1"
+        Insert(db.ConnectionString(), "U4512_ESVT_DETAILS_INSERT", "@NPP_ID", "@FILE_ID", 1, "@N_PC", nPs,
+               "@D_ES", New Date(2026, 12, 10, 9, 0, 0), "@SIZE_ES", 2048, "@ND", "1")
+        Dim folder = NewFolder()
+        Dim receipt = Path.Combine(folder, "E" & VK.MakeXMlFileName_138(nPs).Substring(1))
+        File.WriteAllText(receipt, "<?xml version=""1.0"" encoding=""windows-1251""?><KVIT><REZ_ES>ЭСВТ не принято</REZ_ES>" &
+                          "<DATE_ES>10/12/2026</DATE_ES><TIME_ES>09:00:00</TIME_ES><DATE_KVIT>11/12/2026</DATE_KVIT><TIME_KVIT>15:30:00</TIME_KVIT>" &
+                          "<SIZE_ES>2048</SIZE_ES><OPER>ЦБ</OPER><TEL_OPER>1</TEL_OPER></KVIT>", Text.Encoding.GetEncoding(1251))
+        Dim main = MainWindow()
+        Dim kept = Common.gPathToESC4512U_KVIT
+        Common.gPathToESC4512U_KVIT = folder
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm4512U_ESVT_KVIT)(Sub(f) f.btnSaveKvitok.PerformClick())
+                Run(main, "mnuESVT_Kvit_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Приём квитанций осуществлён успешно."))
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathToESC4512U_KVIT = kept
+        End Try
+        Dim message = Rows(db.ConnectionString(), "U4512_ESVT_DETAILS_SELECT_BY_FILE_ID", "@FILE_ID", 1).Rows.Cast(Of DataRow).Single(Function(r) CStr(r("N_PC")) = nPs)
+        Assert.Equal(1, CInt(message("STATUS_CHECK")))
+        Assert.Equal(New Date(2026, 12, 11, 15, 30, 0), CDate(message("D_REPLY")))
+        Assert.Equal(Path.GetFileName(receipt), CStr(message("REPLY_FILENAME")))
+    End Sub
+
 End Class
