@@ -429,12 +429,19 @@ Namespace BCCAS.Data
                         e.FormattingApplied = True
                     End If
                 End If
-                ' An image cell without a value shows no image (Mono's own formatting throws on DBNull).
-                If TypeOf Columns(e.ColumnIndex) Is DataGridViewImageColumn AndAlso IsDBNull(e.Value) Then
+                ' An image column bound to a flag (PR_CLOSE '*', D_LOAD, a bit) shows its image while the flag is set.
+                Dim imageColumn As GridViewImageColumn = TryCast(Columns(e.ColumnIndex), GridViewImageColumn)
+                If imageColumn IsNot Nothing AndAlso Not TypeOf e.Value Is Image Then
+                    Dim isSet As Boolean = e.Value IsNot Nothing AndAlso Not IsDBNull(e.Value) AndAlso e.Value.ToString().Trim() <> "" AndAlso Not e.Value.Equals(False)
+                    e.Value = If(isSet, imageColumn.Image, Nothing)
+                    e.FormattingApplied = True
+                ElseIf TypeOf Columns(e.ColumnIndex) Is DataGridViewImageColumn AndAlso IsDBNull(e.Value) Then
+                    ' Another image cell without a value shows no image (Mono's own formatting throws on DBNull).
                     e.Value = Nothing
                     e.FormattingApplied = True
                 End If
-                ' The row's text colour (the legend's). The colour rule may read a cell's FormattedValue, which formats again: that inner pass takes no colour.
+                ' The row's text colour (the legend's). The colour rule may read a cell's FormattedValue, which formats again:
+                ' that inner pass takes no colour.
                 If GetRowColor IsNot Nothing AndAlso Not coloring Then
                     coloring = True
                     Try
