@@ -338,17 +338,8 @@ Public Class Jobs13_CbExchangeTests
     Public Sub Violations_AddedByHandIsSavedAndListed()
         Dim nPs As String = Nothing, psID As Integer
         Dim client = ClientWithUk(nPs, psID)
-        Dim norm = New Random().Next(1000, 9999)
-        Using con As New SqlClient.SqlConnection(db.ConnectionString())
-            con.Open()
-            Dim cmd As New SqlClient.SqlCommand("TYPES_VIOLATIONS_INSERT", con) With {.CommandType = CommandType.StoredProcedure}
-            cmd.Parameters.AddWithValue("@N_ACCEPT_AKT", "181-И")
-            cmd.Parameters.AddWithValue("@D_ACCEPT_AKT", New Date(2017, 8, 16))
-            cmd.Parameters.AddWithValue("@N_PUNKT", "5.7")
-            cmd.Parameters.AddWithValue("@NAME_REGULATORY_ACT", "Инструкция 181-И")
-            cmd.Parameters.AddWithValue("@VIOLATION_TYPE", norm)
-            cmd.ExecuteNonQuery()
-        End Using
+        Dim norm = Insert(db.ConnectionString(), "TYPES_VIOLATIONS_INSERT", "@VIOLATION_TYPE", "@N_ACCEPT_AKT", "181-И",
+                          "@D_ACCEPT_AKT", New Date(2017, 8, 16), "@N_PUNKT", "5.7", "@NAME_REGULATORY_ACT", "Инструкция 181-И")
         Dim listed As New List(Of Integer)
         Dim main = MainWindow()
         FrmMDI_RESIDENTS.RefreshResidents(BCCAS.Data.RowSelect.Down, client)
