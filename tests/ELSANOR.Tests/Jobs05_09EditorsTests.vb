@@ -363,6 +363,138 @@ Public Class Jobs05_09EditorsTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' What the report viewer shows after a list window's «Просмотр», the print settings read as the program's start
+    ''' reads them (the viewers it opened are closed).
+    ''' </summary>
+    Private Shared Function Viewed(jobs As DocumentJobs, view As System.Action) As String
+        ReadBCCASSET()
+        Try
+            jobs.Answering(view)
+            Dim viewer = DirectCast(GetType(FrmReportViewer).GetField("Viewer", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), Control)
+            Return If(viewer.Controls.Count = 0, "", viewer.Controls(0).Text)
+        Finally
+            For Each f In Application.OpenForms.OfType(Of FrmReportViewer).ToList()
+                f.Dispose()
+            Next
+        End Try
+    End Function
+
+    <Fact>
+    Public Sub ViewContract_ShowsItsMainInformationReport() ' 5.10
+        Using jobs As New DocumentJobs(db)
+            Contract(jobs, Partner(jobs))
+            Dim frm = jobs.Open(Of FrmMDI_DOGOVOR)(MDI.MDIForm.Dogovor)
+            Dim text = Viewed(jobs, Sub() frm.View())
+            Assert.Empty(jobs.Messages)
+            Assert.Contains("DOGOVOR_REPORT", text)
+            Assert.Contains("К-1", text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ContractSaldo_ShowsTheSaldoReport() ' 5.9
+        Using jobs As New DocumentJobs(db)
+            Contract(jobs, Partner(jobs))
+            Dim frm = jobs.Open(Of FrmMDI_DOGOVOR)(MDI.MDIForm.Dogovor)
+            Dim text = Viewed(jobs, Sub() frm.ReportSaldoZadol())
+            Assert.Empty(jobs.Messages)
+            Assert.Contains("DOGOVOR_SALDO", text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ViewBankControlStatement_ShowsTheVBKOfTheUK() ' 6.10
+        Using jobs As New DocumentJobs(db)
+            Registered(jobs)
+            Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+            Dim text = Viewed(jobs, Sub() frm.ViewVBK())
+            Assert.True(jobs.Messages.Count = 0, String.Join(" | ", jobs.Messages))
+            Assert.Contains("VBK_CONTRACT_181I", text)
+            Assert.Contains("24020001/1481/0000/1/1", text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ViewVBKSectionI_ShowsTheRegistrationInformation() ' 6.11
+        Using jobs As New DocumentJobs(db)
+            Registered(jobs)
+            Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+            Dim text = Viewed(jobs, Sub() frm.ViewVBK_R1())
+            Assert.True(jobs.Messages.Count = 0, String.Join(" | ", jobs.Messages))
+            Assert.Contains("VBK_CONTRACT_181I", text)
+            Assert.Contains("24020001/1481/0000/1/1", text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub MakeXMLOfSectionI_WritesTheFileIntoTheChosenFolder() ' 6.13
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "xml_" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        Try
+            Using jobs As New DocumentJobs(db)
+                Dim ps = Registered(jobs)
+                ' The counterparty and the registration record of the UK, as its card saves them.
+                jobs.Insert("IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", ps, "@NAMEP", "Lieferant GmbH", "@KODS", "276", "@NAMES", "ГЕРМАНИЯ")
+                jobs.Insert("PS_PEREVOD_INSERT", "@PEREVOD_ID", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", ps, "@NPP", 1, "@REGNB", "1000/0000", "@D_OFORM_PEREVOD", New Date(2024, 2, 1))
+                ReadBCCASSET()
+                Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+                Dim name As String = Nothing
+                Using answers As New ModalAnswers()
+                    answers.Answer(Of FrmMakeXMLFile)(
+                        Sub(f)
+                            name = f.tbNameXMLFile.Text
+                            f.tbPathXMLFile.Text = folder
+                            f.btnMakeXMLFile.PerformClick()
+                        End Sub)
+                    frm.MakeXML(True)
+                    Assert.True(answers.Texts.Count = 1, String.Join(" | ", answers.Texts))
+                    Assert.Contains("Формирование XML-файла выполнено.", answers.Texts(0))
+                End Using
+                Assert.StartsWith("PS24020001_1481_0000_1_1_", name)
+                Dim xml = IO.File.ReadAllText(IO.Path.Combine(folder, name), Text.Encoding.GetEncoding(1251))
+                Assert.Contains("Lieferant GmbH", xml)
+            End Using
+        Finally
+            IO.Directory.Delete(folder, True)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub UKMainInformation_ShowsItsReport() ' 6.12
+        Using jobs As New DocumentJobs(db)
+            Registered(jobs)
+            Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+            Dim text = Viewed(jobs, Sub() frm.ViewReportMain())
+            Assert.True(jobs.Messages.Count = 0, String.Join(" | ", jobs.Messages))
+            Assert.Contains("PS_REPORT", text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ViewCurrencyOperationCertificate_ShowsItsReport() ' 8.7
+        Using jobs As New DocumentJobs(db)
+            Operation(jobs)
+            Dim frm = jobs.Open(Of FrmMDI_VO)(MDI.MDIForm.VO)
+            Dim text = Viewed(jobs, Sub() frm.View())
+            Assert.Empty(jobs.Messages)
+            Assert.Contains("SPR_VAL_OPR", text)
+            Assert.Contains("10100", text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ViewConfirmingDocumentsCertificate_ShowsItsReport() ' 9.9
+        Using jobs As New DocumentJobs(db)
+            Document(jobs, Registered(jobs))
+            Dim frm = jobs.Open(Of FrmMDI_SPD)(MDI.MDIForm.SPD)
+            Dim text = Viewed(jobs, Sub() frm.View())
+            Assert.Empty(jobs.Messages)
+            Assert.Contains("SPR_CONFIRM", text)
+            Assert.Contains("А-1", text)
+        End Using
+    End Sub
+
     ' The list of violated norms, as the UK card opens it when the check flags norms (FrmUK_Contract.10.vb:279): the
     ' flagged points come up enabled and ticked (chk*_EnabledChanged), the others stay off; «Включить» writes the
     ' ticks back to the card's flags and answers OK, and refuses when nothing is ticked.
