@@ -276,6 +276,30 @@ Public Class Jobs01_04MoreTests
         End Using
     End Sub
 
+    ' 4.5 Context menu of a list: «Копировать «…»» offered over a cell puts that cell's value on the clipboard.
+    <Fact>
+    Public Sub CopyValue_PutsTheCellOnTheClipboard()
+        Dim fio = "Петров Пётр " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim id = Insert(db.ConnectionString(), "UPOLNOMB_INSERT", "@UPOLNOMB_ID", "@FIO", fio, "@DOL", "Кассир")
+        Dim main = MainWindow()
+        Try
+            ShowMain(main)
+            Run(main, "mnuUpolnomB_Click")
+            Dim register = DirectCast(main.GetMDIForm(MDI.MDIForm.UpolnomB), FrmMDI_UPOLNOM_B)
+            Dim grid = register.GridUpolnomB
+            grid.SetCurrentRow(New PrimaryKey From {{"UPOLNOMB_ID", id}})
+            grid.CurrentCell = grid.CurrentRow.Cells("FIO")
+            Dim cell = grid.GetCellDisplayRectangle(grid.CurrentCell.ColumnIndex, grid.CurrentCell.RowIndex, False)
+            register.DocumentsContextMenu.Show(grid, New Point(cell.X + cell.Width \ 2, cell.Y + cell.Height \ 2))
+            Assert.True(register.menuCopyValue.Visible)
+            Assert.Equal("Копировать «" & fio & "»", register.menuCopyValue.Text)
+            Run(register, "DocumentsContextMenu_ItemClicked", register.DocumentsContextMenu, New ToolStripItemClickedEventArgs(register.menuCopyValue))
+            Assert.Equal(fio, Clipboard.GetText())
+        Finally
+            CloseMainWindow()
+        End Try
+    End Sub
+
     ' 4.7 «Фильтр» on the actions toolbar drops down the register's own filter menu; a filter chosen there
     ' reloads the register under its name.
     <Fact>
