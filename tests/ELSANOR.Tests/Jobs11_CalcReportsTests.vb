@@ -391,6 +391,37 @@ Public Class Jobs11_CalcReportsTests
         Assert.Equal(New Object() {False, True, folder}, shownAgain)
     End Sub
 
+    ' 11.7 0409664 calculation details for a period: the payments of the chosen operation code are shown in the
+    ' section I details, with the period.
+    <Fact>
+    Public Sub F664Details_ShowsThePaymentsOfTheChosenCode()
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Детали»", "@NAMER_FOR_LIST", "ООО «Детали»")
+        Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@KODOP", "11100", "@N_REFER", "ПП-664-11100")
+        Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@KODOP", "10100", "@N_REFER", "ПП-664-10100")
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().Answer(Of Frm664DetailsCalc)(
+            Sub(f)
+                f.rbtnPeriod.Checked = True
+                f.tbD_BEG.Text = "01.03.2026"
+                f.tbD_END.Text = "31.03.2026"
+                f.cmbKODOP.Text = "11100"
+                f.btnRun.PerformClick()
+            End Sub)
+            Try
+                Run(main, "mnu664Details_Click")
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.True(answers.Texts.Count = 0, String.Join(" | ", answers.Texts))
+        End Using
+        Dim shown = ShownText()
+        CloseViewers()
+        Assert.Contains("F664_2_DETAILS_CALC_I", shown)
+        Assert.Contains("D_BEG_PERIOD = 01.03.2026", shown)
+        Assert.Contains("ПП-664-11100", shown)
+        Assert.DoesNotContain("ПП-664-10100", shown)
+    End Sub
+
     ' 12.25-12.27 321-П monitoring: the grids' colour legends; the legend of the list not yet sent has only the
     ' colour of operations the system recommends.
     <Fact>
