@@ -179,7 +179,8 @@ Public Class SqlStore
                     For Each r In selected
                         rs.Rows.Add(cols.Select(Function(c) Cell(r, c)).ToArray())
                     Next
-                Else
+                ElseIf s = 0 OrElse Not name.EndsWith("_CHECK_EXISTS") Then
+                    ' (A *_CHECK_EXISTS check answers RC = 0 and, in its later sets, nothing missing: no rows.)
                     rs.Rows.Add(cols.Select(Function(c) Answer(c, key, newKey, current, passed)).ToArray())
                 End If
                 res.Sets.Add(rs)

@@ -422,6 +422,43 @@ Public Class Jobs11_CalcReportsTests
         Assert.DoesNotContain("ПП-664-10100", shown)
     End Sub
 
+    ' 11.5 0409664 → export to KLIKO, for a period: each currency of the period's section I results is written with
+    ' its totals (the linked totals set) and balances, then its operation codes.
+    <Fact>
+    Public Sub F664ExportToKliko_WritesTheCurrenciesOfThePeriod()
+        Dim folder = Path.Combine(Path.GetTempPath(), "F664_KLIKO_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        ' What the period calculation leaves: one currency of section I and its operation code.
+        Rows(db.ConnectionString(), "F664_4_PERIOD_R1_INSERT", "@D_BEG", #3/1/2025#, "@D_END", #3/31/2025#, "@KVAL", "840", "@NAMEV", "Доллар США",
+             "@REST_BEGIN", 100D, "@REST_END", 150D, "@TOTAL_SUM_OUT", 20D, "@TOTAL_SUM_IN", 70D)
+        Rows(db.ConnectionString(), "F664_4_PERIOD_R1_KODOP_INSERT", "@D_BEG", #3/1/2025#, "@D_END", #3/31/2025#, "@KVAL", "840", "@KODOP", "11100",
+             "@SUM_OUT", 20D, "@SUM_IN", 70D)
+        Dim protocols = gPathProtokol
+        Dim main = MainWindow()
+        gPathProtokol = folder
+        Dim file = Path.Combine(folder, "F6640325.SAV")
+        Using answers = New ModalAnswers().Answer(Of Frm664_KLIKO)(
+            Sub(f)
+                f.rbtnPeriod.Checked = True
+                f.tbD_BEG.Text = "01.03.2025"
+                f.tbD_END.Text = "31.03.2025"
+                f.tbPath.Text = file
+                f.btnRun.PerformClick()
+            End Sub)
+            Try
+                Run(main, "mnu664ExportKLIKO_Click")
+            Finally
+                CloseMainWindow()
+                gPathProtokol = protocols
+            End Try
+            Assert.True(answers.Texts.Any(Function(t) t.Contains("Подготовка информации для отчёта по форме 0409664 выполнена")), String.Join(" | ", answers.Texts))
+        End Using
+        Dim lines = IO.File.ReadAllLines(file, Text.Encoding.GetEncoding(866))
+        Directory.Delete(folder, True)
+        Assert.Contains("""840"",""Доллар США"",""Всего"",""20.000"",""70.000"",""100.000"",""150.000"",""2"",""1"",""""", lines)
+        Assert.Contains("""840"","""",""11100"",""20.000"",""70.000"","""","""",""2"",""0"",""1""", lines)
+    End Sub
+
     ' 12.25-12.27 321-П monitoring: the grids' colour legends; the legend of the list not yet sent has only the
     ' colour of operations the system recommends.
     <Fact>
