@@ -459,6 +459,45 @@ Public Class Jobs11_CalcReportsTests
         Assert.Contains("""840"","""",""11100"",""20.000"",""70.000"","""","""",""2"",""0"",""1""", lines)
     End Sub
 
+    ' 11.11 0409402 → export to PTK PSD: the marked bank's attributes and the month's exported cells are written to the
+    ' exchange file.
+    <Fact>
+    Public Sub F402ExportToPtkPsd_WritesTheBanksCells()
+        Dim folder = Path.Combine(Path.GetTempPath(), "F402_PTK_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        ' What F402_EXPORT_PTK_PCD leaves for the bank and month: one cell of the report.
+        Rows(db.ConnectionString(), "F402_PTK_PCD_INSERT", "@UID", BCCAS.Current.User.UID, "@YEAR", "2025", "@MONTH", "08", "@DATE_OTCH", #9/1/2025#,
+             "@BIK", "044525000", "@KOD_ROW", "1", "@KOD_COLUMN", "3", "@DATA", "978")
+        Dim protocols = gPathProtokol
+        Dim main = MainWindow()
+        gPathProtokol = folder
+        Dim file = Path.Combine(folder, "F402.txt")
+        Using answers = New ModalAnswers().Answer(Of Frm402_PTK_PCD)(
+            Sub(f)
+                f.cmbYear.Text = "2025"
+                f.cmbMonth.SelectedIndex = 7
+                f.rbtnBIK.Checked = True
+                f.grdBANKS(0, 1) = True
+                f.tbRegN.Text = "1000"
+                f.tbPath.Text = file
+                f.btnRun.PerformClick()
+            End Sub)
+            answers.Yes = True
+            Try
+                Run(main, "mnu402ExportPTKPCD_Click")
+            Finally
+                CloseViewers()
+                CloseMainWindow()
+                gPathProtokol = protocols
+            End Try
+            Assert.True(answers.Texts.Any(Function(t) t.Contains("Для экспорта информации в программу ПТК ПСД сформирован файл")), String.Join(" | ", answers.Texts))
+        End Using
+        Dim lines = IO.File.ReadAllLines(file, Text.Encoding.GetEncoding(1251))
+        Directory.Delete(folder, True)
+        Assert.Contains(lines, Function(l) l.StartsWith("044525000" & vbTab) AndAlso l.Contains(vbTab & "regnom" & vbTab & "1000" & vbTab & "F402"))
+        Assert.Contains(lines, Function(l) l.StartsWith("044525000" & vbTab) AndAlso l.EndsWith(vbTab & "F402" & vbTab & "1" & vbTab & "3" & vbTab & "978" & vbTab & "$empty$"))
+    End Sub
+
     ' 12.25-12.27 321-П monitoring: the grids' colour legends; the legend of the list not yet sent has only the
     ' colour of operations the system recommends.
     <Fact>
