@@ -21,6 +21,8 @@ Public Class SqlStore
         Public Table As String
         Public Key As String
         Public Sets As New List(Of List(Of String))
+        ''' <summary>Result columns given as NAME=COLUMN: the column of the table the name answers.</summary>
+        Public Aliases As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
     End Class
 
     Private Class Table
@@ -45,12 +47,15 @@ Public Class SqlStore
             Dim p As New ProcInfo With {.Table = f(1), .Key = f(2)}
             If f.Length > 3 AndAlso f(3) <> "" Then
                 For Each part In f(3).Split("|"c)
-                    p.Sets.Add(part.Split(","c).Where(Function(x) x <> "").ToList())
+                    p.Sets.Add(part.Split(","c).Where(Function(x) x <> "").Select(Function(x) x.Split("="c)(0)).ToList())
+                    For Each spec In part.Split(","c).Where(Function(x) x.Contains("="))
+                        p.Aliases(spec.Split("="c)(0)) = spec.Split("="c)(1)
+                    Next
                 Next
             End If
             procs(f(0)) = p
             Dim ent = If(p.Table <> "", p.Table, Split(f(0)).Item1)
-            If p.Key <> "" AndAlso ent <> "" Then keys(ent) = p.Key
+            If p.Key <> "" AndAlso ent <> "" AndAlso Not keys.ContainsKey(ent) Then keys(ent) = p.Key
         Next
         If File.Exists(DataFile) Then
             tables = Load(File.ReadAllLines(DataFile, Encoding.UTF8))
@@ -80,26 +85,46 @@ Public Class SqlStore
     Public Function [Call](name As String, args As List(Of SqlArg)) As CallResult
         SyncLock gate
             Dim res As New CallResult()
+            If name = "RESIDENTS_MOVE_REKVIZIT_TO_UK" Then Return MoveRequisitesToUK(args)
             If CallFunction(name, args, res) Then Return res
             If name = "DOCUMENTS_CLOSE_OPEN" Then Return CloseOpenDocuments(args)
             If name.EndsWith("_SAVE_VALUE") Then Return SaveValue(name.Substring(0, name.Length - "_SAVE_VALUE".Length), args)
+            If name = "PS_SELECT_DOUBLE" Then Return DoubleContracts()
+            Dim listed = Raspred(name, args)
+            If listed IsNot Nothing Then Return listed
             Dim info As ProcInfo = Nothing
             procs.TryGetValue(name, info)
+            If name.EndsWith("_DEF_NUM_F", StringComparison.OrdinalIgnoreCase) AndAlso info IsNot Nothing AndAlso info.Sets.Count > 0 AndAlso
+               info.Sets(0).Contains("NUM_F") Then Return NextFileNumber(name.Substring(0, name.Length - "_DEF_NUM_F".Length), args)
+            If name = "VIDOP_UPDATE_PR" Then Return SetOperationCodeFlag(args)
+            If name = "SPR_CONFIRM_EXCLUDE_PD_FROM_SPR" Then Return ExcludeFromCertificate(args)
+            Dim def = name.IndexOf("_DEF_", StringComparison.Ordinal)
+            If def < 0 Then def = name.IndexOf("_SELECT_NEXT_", StringComparison.Ordinal)
+            If def > 0 AndAlso procs.ContainsKey(name) AndAlso procs(name).Sets.Count = 1 AndAlso procs(name).Sets(0).Count = 1 Then
+                Return NextNumber(name.Substring(0, def), procs(name).Sets(0)(0), args)
+            End If
             If info Is Nothing Then info = New ProcInfo With {.Table = ""}
             Dim sv = Split(name)
             Dim tableName = If(info.Table <> "", info.Table, sv.Item1)
+            ' Registered contracts (UK_*) are the rows of the deal passports' table PS under the forms of 181-И.
+            If tableName.Equals("UK", StringComparison.OrdinalIgnoreCase) Then tableName = "PS"
             Dim verb = sv.Item2
+            ' PS_UK_CONVERT brings a passport to the form of 181-И or back: its row takes the passed PRIZ_138.
+            If name = "PS_UK_CONVERT" Then tableName = "PS" : verb = "UPDATE"
             ' *_DEF_NPP (and *_DEF_NPP_BY_...): the next number among the rows of the entity before it.
             Dim numberAt = name.IndexOf("_DEF_NPP", StringComparison.OrdinalIgnoreCase)
             If numberAt > 0 Then tableName = name.Substring(0, numberAt) : verb = "DEF"
-            ' A name without a verb whose line names a table (the schema queries) reads that table.
-            If verb = "" AndAlso info.Table <> "" Then verb = "SELECT"
+            ' A name without a verb whose line names a table (the schema queries) reads that table; naming its key
+            ' too, it updates the key's row (PS_D_REC_SEND_FTS).
+            If verb = "" AndAlso info.Table <> "" Then verb = If(info.Key <> "", "UPDATE", "SELECT")
             Dim passed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
             For Each a In args
                 If Not a.Name.StartsWith("#") Then passed(a.Name) = a.Value
             Next
             Dim key As String = Nothing
             If tableName <> "" Then keys.TryGetValue(tableName, key)
+            ' A change whose line names its own key (a receipt finds its archive by file name) looks the row up by it.
+            If info.Key <> "" AndAlso verb <> "INSERT" Then key = info.Key
             Dim t As Table = Nothing
             If tableName <> "" AndAlso Not tables.TryGetValue(tableName, t) Then t = New Table()
             Dim current As Dictionary(Of String, Object) = Nothing
@@ -118,7 +143,7 @@ Public Class SqlStore
                     Dim rs As New ResultSet()
                     rs.Columns.AddRange(cols)
                     For Each r In rows
-                        rs.Rows.Add(cols.Select(Function(c) If(mark IsNot Nothing AndAlso c = "MARK", mark, If(r.ContainsKey(c), Cell(r, c), Answer(c, Nothing, Nothing, Nothing, NoArgs)))).ToArray())
+                        rs.Rows.Add(cols.Select(Function(c) If(mark IsNot Nothing AndAlso c = "MARK", mark, If(r.ContainsKey(c), Cell(r, c), If(info.Aliases.ContainsKey(c), Cell(r, info.Aliases(c)), Computed(c, r))))).ToArray())
                     Next
                     res.Sets.Add(rs)
                     current = rows.FirstOrDefault()
@@ -152,8 +177,9 @@ Public Class SqlStore
                     For Each r In rows
                         Select Case verb
                             Case "UPDATE", "SET"
+                                ' @UID names who makes the change, not a value of the row.
                                 For Each kv In passed
-                                    If Not IsStatus(kv.Key) Then r(kv.Key) = kv.Value : AddColumn(t, kv.Key)
+                                    If Not IsStatus(kv.Key) AndAlso Not kv.Key.Equals("UID", StringComparison.OrdinalIgnoreCase) Then r(kv.Key) = kv.Value : AddColumn(t, kv.Key)
                                 Next
                             Case "DELETE"
                                 t.Rows.Remove(r)
@@ -166,7 +192,26 @@ Public Class SqlStore
                     Next
                     If rows.Count > 0 Then Save()
                     current = rows.FirstOrDefault()
+                    ' A row named by a key the caller gives, not a number handed out here (a calendar day), is made when missing.
+                    If current Is Nothing AndAlso verb = "UPDATE" AndAlso key IsNot Nothing AndAlso Not key.EndsWith("ID", StringComparison.OrdinalIgnoreCase) AndAlso
+                       passed.ContainsKey(key) AndAlso Not TypeOf passed(key) Is DBNull Then
+                        current = New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+                        For Each kv In passed.Where(Function(x) Not IsStatus(x.Key))
+                            current(kv.Key) = kv.Value
+                        Next
+                        AddRow(tableName, t, current)
+                    End If
             End Select
+
+            ' An electronic copy's NAME_PATH_URL, as its lists show it: the path or URL, else the name of the file kept here.
+            If tableName = "GRAFIC_FILES" AndAlso res.Sets.Count > 0 Then
+                Dim url = res.Sets(0).Columns.IndexOf("NAME_PATH_URL"), p = res.Sets(0).Columns.IndexOf("PATH"), n = res.Sets(0).Columns.IndexOf("NAME_FILE")
+                If url >= 0 AndAlso p >= 0 AndAlso n >= 0 Then
+                    For Each row In res.Sets(0).Rows
+                        If TypeOf row(url) Is DBNull Then row(url) = If(TypeOf row(p) Is DBNull, row(n), row(p))
+                    Next
+                End If
+            End If
 
             ' Every other result set, and every set of the other verbs, is one row of the status answer.
             Dim firstExtra = If(verb = "SELECT" OrElse verb = "SEL" OrElse verb = "DEF", 1, 0)
@@ -211,9 +256,27 @@ Public Class SqlStore
 
     Private Shared ReadOnly NoArgs As New Dictionary(Of String, Object)
 
+    ''' <summary>A column the selecting procedures compute, not stored: the days left to D_END (KOL_DAY, 0 without
+    ''' one), the user's mark PR_SELECT (0, none made), the sum of a PD or payment distributed (SUMK_RASP) and left
+    ''' (SUMK_OSTATOK); any other is NULL.</summary>
+    Private Function Computed(column As String, r As Dictionary(Of String, Object)) As Object
+        Select Case column.ToUpperInvariant()
+            Case "SUMK_RASP", "SUMK_RASP_PD"
+                Return Distributed(r)
+            Case "SUMK_OSTATOK"
+                Return Amount(Cell(r, "SUMK")) - Distributed(r)
+            Case "KOL_DAY"
+                Dim d = Cell(r, "D_END")
+                Return If(TypeOf d Is Date, CInt((DirectCast(d, Date).Date - Today).TotalDays), 0)
+            Case "PR_SELECT"
+                Return 0
+        End Select
+        Return Answer(column, Nothing, Nothing, Nothing, NoArgs)
+    End Function
+
     Private Shared Function IsMessage(name As String) As Boolean
         Dim n = name.ToUpperInvariant()
-        Return n.Contains("ERR") OrElse n.Contains("MSG") OrElse n.Contains("MESSAGE")
+        Return n.Contains("ERR") OrElse n = "MSG" OrElse n.EndsWith("_MSG") OrElse n.Contains("MESSAGE")
     End Function
 
     Private Shared Function IsStatus(name As String) As Boolean
@@ -232,6 +295,8 @@ Public Class SqlStore
         For Each kv In passed
             If kv.Key.Equals("UID", StringComparison.OrdinalIgnoreCase) Then Continue For
             If TypeOf kv.Value Is DBNull OrElse kv.Value Is Nothing OrElse TdsType.ToText(kv.Value) = "" Then Continue For
+            ' The net number 000 is the operator who sees every client's records.
+            If kv.Key.Equals("NSET", StringComparison.OrdinalIgnoreCase) AndAlso TdsType.ToText(kv.Value).Trim() = "000" Then Continue For
             If Not t.Columns.Contains(kv.Key, StringComparer.OrdinalIgnoreCase) Then Continue For
             ' An id of 0 is the report filters' «все» (keys start at 1): it matches all.
             If kv.Key.EndsWith("_ID", StringComparison.OrdinalIgnoreCase) AndAlso Normal(kv.Value) = "0" Then Continue For
@@ -284,6 +349,97 @@ Public Class SqlStore
         tables(name) = t
         Save()
     End Sub
+
+    ''' <summary>*_DEF_NUM_F: the next free number of the day's files (NUM_F), one above those of the table's rows of that DATE_F.</summary>
+    Private Function NextFileNumber(table As String, args As List(Of SqlArg)) As CallResult
+        Dim day = args.FirstOrDefault(Function(a) a.Name.Equals("DATE_F", StringComparison.OrdinalIgnoreCase))
+        Dim t As Table = Nothing
+        Dim max = 0
+        If tables.TryGetValue(table, t) Then
+            For Each r In t.Rows.Where(Function(x) day Is Nothing OrElse Normal(Cell(x, "DATE_F")) = Normal(day.Value))
+                Dim n As Integer
+                If Integer.TryParse(TdsType.ToText(Cell(r, "NUM_F")), n) Then max = Math.Max(max, n)
+            Next
+        End If
+        Dim res As New CallResult()
+        Dim rs As New ResultSet()
+        rs.Columns.Add("NUM_F")
+        rs.Rows.Add(New Object() {max + 1})
+        res.Sets.Add(rs)
+        Return res
+    End Function
+
+    ''' <summary>The distribution of PD over payments, kept as links (table RASPRED: RESIDENT_ID, OPL_ID, PD_ID, SUMK).
+    ''' OPLATA_SPR_CONFIRM_RASPRED adds a link, OPLATA_SPR_CONFIRM_CANCEL_RASPRED takes its sum off the links of the
+    ''' payment and PD, CANCEL_RASPRED drops the client's links (all, no client given); these answer Nothing (the status
+    ''' follows as usual). OPLATA_SELECT_(NOT)RASPRED list the payments distributed onto the PD (the client's payments
+    ''' with a remainder), SPR_CONFIRM_SELECT_(NOT)RASPRED the PD the payment went to (the client's PD with a remainder).</summary>
+    Private Function Raspred(name As String, args As List(Of SqlArg)) As CallResult
+        Dim passed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+        For Each a In args
+            passed(a.Name) = a.Value
+        Next
+        Dim links As Table = Nothing
+        If Not tables.TryGetValue("RASPRED", links) Then links = New Table()
+        Dim same = Function(r As Dictionary(Of String, Object), c As String) Not passed.ContainsKey(c) OrElse IsDBNull(passed(c)) OrElse Normal(Cell(r, c)) = Normal(passed(c))
+        Select Case name
+            Case "OPLATA_SPR_CONFIRM_RASPRED"
+                Dim link As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+                For Each c In {"RESIDENT_ID", "OPL_ID", "PD_ID", "SUMK"}
+                    link(c) = If(passed.ContainsKey(c), passed(c), DBNull.Value)
+                Next
+                AddRow("RASPRED", links, link)
+            Case "OPLATA_SPR_CONFIRM_CANCEL_RASPRED"
+                Dim left = Amount(If(passed.ContainsKey("SUMK"), passed("SUMK"), DBNull.Value))
+                For Each link In links.Rows.Where(Function(r) same(r, "OPL_ID") AndAlso same(r, "PD_ID")).ToList()
+                    Dim taken = Math.Min(left, Amount(link("SUMK")))
+                    link("SUMK") = Amount(link("SUMK")) - taken
+                    left -= taken
+                    If Amount(link("SUMK")) <= 0 Then links.Rows.Remove(link)
+                Next
+                Save()
+            Case "CANCEL_RASPRED"
+                links.Rows.RemoveAll(Function(r) same(r, "RESIDENT_ID"))
+                Save()
+            Case "OPLATA_SELECT_RASPRED", "OPLATA_SELECT_NOTRASPRED", "SPR_CONFIRM_SELECT_RASPRED", "SPR_CONFIRM_SELECT_NOTRASPRED"
+                Dim onPayments = name.StartsWith("OPLATA")
+                Dim own = If(onPayments, "OPL_ID", "PD_ID"), other = If(onPayments, "PD_ID", "OPL_ID")
+                Dim docs As Table = Nothing
+                If Not tables.TryGetValue(If(onPayments, "OPLATA", "SPR_CONFIRM"), docs) Then docs = New Table()
+                Dim here = Function(r As Dictionary(Of String, Object)) links.Rows.Where(Function(l) Normal(Cell(l, own)) = Normal(Cell(r, own)) AndAlso same(l, other)).Sum(Function(l) Amount(l("SUMK")))
+                Dim picked = If(name.Contains("NOTRASPRED"),
+                                docs.Rows.Where(Function(r) same(r, "RESIDENT_ID") AndAlso Amount(Cell(r, "SUMK")) - Distributed(r) > 0),
+                                docs.Rows.Where(Function(r) here(r) > 0))
+                Dim rs As New ResultSet()
+                rs.Columns.AddRange(procs(name).Sets(0))
+                For Each r In picked
+                    rs.Rows.Add(rs.Columns.Select(Function(c)
+                                                      If c.StartsWith("SUM_RASPR_THIS") Then Return CObj(here(r))
+                                                      If c = "SUM_RASPR_ALL" OrElse c = "SUM_RASPR" Then Return Distributed(r)
+                                                      If c = "SUM_OST" Then Return Amount(Cell(r, "SUMK")) - Distributed(r)
+                                                      If c.EndsWith("_DOG_ID") Then Return Cell(r, "DOG_ID")
+                                                      Return Cell(r, c)
+                                                  End Function).ToArray())
+                Next
+                Dim res As New CallResult()
+                res.Sets.Add(rs)
+                Return res
+        End Select
+        Return Nothing
+    End Function
+
+    ''' <summary>The sum distributed of a payment (a row with OPL_ID) or a PD.</summary>
+    Private Function Distributed(r As Dictionary(Of String, Object)) As Decimal
+        Dim links As Table = Nothing
+        If Not tables.TryGetValue("RASPRED", links) Then Return 0
+        Dim own = If(r.ContainsKey("OPL_ID"), "OPL_ID", "PD_ID")
+        Return links.Rows.Where(Function(l) Normal(Cell(l, own)) = Normal(Cell(r, own))).Sum(Function(l) Amount(l("SUMK")))
+    End Function
+
+    Private Shared Function Amount(v As Object) As Decimal
+        If v Is Nothing OrElse IsDBNull(v) Then Return 0
+        Return Decimal.Parse(TdsType.ToText(v), NumberStyles.Float, CultureInfo.InvariantCulture)
+    End Function
 
     ''' <summary>DOCUMENTS_CLOSE_OPEN: every document table flagged 1 (@DOGOVOR, @PS, @OPLATA, ...) gets PR_CLOSE
     ''' ('*' passed, else NULL) on the rows of the given client, of all clients when none is given.</summary>
@@ -338,6 +494,123 @@ Public Class SqlStore
         rs.Columns.Add("RC")
         rs.Rows.Add(New Object() {0})
         res.Sets.Add(rs)
+        Return res
+    End Function
+
+    ''' <summary>RESIDENTS_MOVE_REKVIZIT_TO_UK: the client's requisites copied into its UK (PS) open for editing, with
+    ''' @PRIZ 1 only those on register (no D_CLOSE); @UCOUNT the number updated.</summary>
+    Private Function MoveRequisitesToUK(args As List(Of SqlArg)) As CallResult
+        Dim passed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+        For Each a In args
+            passed(a.Name) = a.Value
+        Next
+        Dim residents As Table = Nothing, ps As Table = Nothing, count = 0
+        Dim client = If(tables.TryGetValue("RESIDENTS", residents), residents.Rows.FirstOrDefault(Function(r) Normal(Cell(r, "RESIDENT_ID")) = Normal(passed("RESIDENT_ID"))), Nothing)
+        If client IsNot Nothing AndAlso tables.TryGetValue("PS", ps) Then
+            For Each r In ps.Rows.Where(Function(x) Normal(Cell(x, "RESIDENT_ID")) = Normal(passed("RESIDENT_ID")) AndAlso TypeOf Cell(x, "PR_CLOSE") Is DBNull AndAlso
+                                                   (Normal(passed("PRIZ")) <> "1" OrElse TypeOf Cell(x, "D_CLOSE") Is DBNull))
+                For Each c In {"NAMER", "INN", "KPP", "OGRN", "DGR", "SUB", "REGION", "CITY", "PUNKT", "STREET", "HOUSE", "KORPUS", "OFFICE"}
+                    r(c) = Cell(client, c) : AddColumn(ps, c)
+                Next
+                count += 1
+            Next
+            Save()
+        End If
+        Dim res As New CallResult()
+        Dim rs As New ResultSet()
+        rs.Columns.Add("RC")
+        rs.Rows.Add(New Object() {0})
+        res.Sets.Add(rs)
+        res.Outputs("UCOUNT") = count
+        Return res
+    End Function
+
+    ''' <summary>PS_SELECT_DOUBLE: the registered contracts (no D_CLOSE) whose number another registered contract has too.</summary>
+    Private Function DoubleContracts() As CallResult
+        Dim t As Table = Nothing
+        If Not tables.TryGetValue("PS", t) Then t = New Table()
+        Dim registered = t.Rows.Where(Function(r) TypeOf Cell(r, "D_CLOSE") Is DBNull).ToList()
+        Dim rs As New ResultSet()
+        rs.Columns.AddRange(t.Columns)
+        For Each r In registered.Where(Function(x) registered.Where(Function(y) Normal(Cell(y, "N_PS")) = Normal(Cell(x, "N_PS"))).Count() > 1)
+            rs.Rows.Add(t.Columns.Select(Function(c) Cell(r, c)).ToArray())
+        Next
+        If rs.Columns.Count = 0 Then rs.Columns.Add("N_PS")
+        Dim res As New CallResult()
+        res.Sets.Add(rs)
+        Return res
+    End Function
+
+    ''' <summary>VIDOP_UPDATE_PR: the code @KOD of the operation codes gets @PR in its flag column named by @PR_NAME
+    ''' (the list of codes a form offers, FrmTunerVIDOP).</summary>
+    Private Function SetOperationCodeFlag(args As List(Of SqlArg)) As CallResult
+        Dim passed = args.ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim t As Table = Nothing
+        If tables.TryGetValue("VIDOP", t) Then
+            Dim column = TdsType.ToText(passed("PR_NAME")).Trim()
+            For Each r In t.Rows.Where(Function(x) Normal(Cell(x, "KOD")) = Normal(passed("KOD")))
+                r(column) = passed("PR")
+            Next
+            AddColumn(t, column)
+            Save()
+        End If
+        Dim res As New CallResult()
+        Dim rs As New ResultSet()
+        rs.Columns.Add("RC")
+        rs.Rows.Add(New Object() {0})
+        res.Sets.Add(rs)
+        Return res
+    End Function
+
+    ''' <summary>SPR_CONFIRM_EXCLUDE_PD_FROM_SPR: the document @PD_ID leaves its certificate (SPR_ID and NPP cleared);
+    ''' returns 15 when there is no such document, 20 when it is in no certificate.</summary>
+    Private Function ExcludeFromCertificate(args As List(Of SqlArg)) As CallResult
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim t As Table = Nothing
+        Dim rc = 15
+        If tables.TryGetValue("SPR_CONFIRM", t) Then
+            For Each r In t.Rows.Where(Function(x) Normal(Cell(x, "PD_ID")) = Normal(passed("PD_ID")))
+                rc = If(TypeOf Cell(r, "SPR_ID") Is DBNull, 20, 0)
+                r("SPR_ID") = DBNull.Value
+                r("NPP") = DBNull.Value
+            Next
+            Save()
+        End If
+        Dim res As New CallResult()
+        res.Status = rc
+        Dim rs As New ResultSet()
+        rs.Columns.Add("RC")
+        rs.Rows.Add(New Object() {rc})
+        res.Sets.Add(rs)
+        Return res
+    End Function
+
+    ''' <summary>A *_DEF_* or *_SELECT_NEXT_* procedure of one answer column (SPR_VAL_OPR_DEF_SPR_ID, OPLATA_DEF_NPP,
+    ''' SPR_CONFIRM_SELECT_NEXT_SPR_ID, ...): the next free number of that column among the rows of its table that match
+    ''' the passed parameters, as its answer and its OUTPUT parameter.</summary>
+    Private Function NextNumber(tableName As String, column As String, args As List(Of SqlArg)) As CallResult
+        Dim passed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+        For Each a In args
+            If Not a.Name.StartsWith("#") Then passed(a.Name) = a.Value
+        Next
+        passed.Remove(column)
+        Dim max = 0L
+        Dim t As Table = Nothing
+        If tables.TryGetValue(tableName, t) Then
+            For Each r In t.Rows.Where(Function(x) Matches(x, passed, t))
+                Dim v = Cell(r, column)
+                Dim n As Long
+                If Not TypeOf v Is DBNull AndAlso Long.TryParse(TdsType.ToText(v), n) Then max = Math.Max(max, n)
+            Next
+        End If
+        Dim res As New CallResult()
+        Dim rs As New ResultSet()
+        rs.Columns.Add(column)
+        rs.Rows.Add(New Object() {CInt(max + 1)})
+        res.Sets.Add(rs)
+        For Each a In args.Where(Function(x) x.IsOutput)
+            res.Outputs(a.Name) = CInt(max + 1)
+        Next
         Return res
     End Function
 
