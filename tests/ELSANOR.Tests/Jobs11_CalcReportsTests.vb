@@ -498,6 +498,40 @@ Public Class Jobs11_CalcReportsTests
         Assert.Contains(lines, Function(l) l.StartsWith("044525000" & vbTab) AndAlso l.EndsWith(vbTab & "F402" & vbTab & "1" & vbTab & "3" & vbTab & "978" & vbTab & "$empty$"))
     End Sub
 
+    ' 11.40 Additional: UK with violations of 173-ФЗ art. 19 p.1 item 1 to Excel: the chosen client's UK with their
+    ' linked violations and documents are laid out in the workbook shown.
+    <Fact>
+    Public Sub Violations173ToExcel_ListsTheClientsUK()
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Нарушения 173»", "@NAMER_FOR_LIST", "ООО «Нарушения 173»")
+        Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", "25010173/1000/0000/2/1", "@KVALK", "840")
+        Dim before = Directory.GetFiles(Path.GetTempPath(), "Книга*.xlsx").ToList()
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().Answer(Of FrmOTCHET_VIOLATIONS_173_19_1_EXCEL)(
+            Sub(f)
+                Pick(f.cmbResidents, "ООО «Нарушения 173»")
+                f.chk173_1_1.Checked = True
+                f.chk173_1_2.Checked = False
+                f.chkVSend.Checked = True
+                f.btnOpenInExcel.PerformClick()
+            End Sub)
+            Try
+                Run(main, "mnuVIOLATIONS_173_19_1_EXCEL_Click")
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.True(answers.Texts.Count = 0, String.Join(" | ", answers.Texts))
+        End Using
+        ' Other tests may show workbooks meanwhile: the one of this report lists the client's UK.
+        Dim written = Directory.GetFiles(Path.GetTempPath(), "Книга*.xlsx").Except(before).Where(
+            Function(f)
+                Using book As New ClosedXML.Excel.XLWorkbook(f)
+                    Return book.Worksheet(1).CellsUsed().Any(Function(c) c.GetString() = "25010173/1000/0000/2/1")
+                End Using
+            End Function).ToList()
+        Assert.Single(written)
+        File.Delete(written(0))
+    End Sub
+
     ' 12.25-12.27 321-П monitoring: the grids' colour legends; the legend of the list not yet sent has only the
     ' colour of operations the system recommends.
     <Fact>
