@@ -532,6 +532,50 @@ Public Class Jobs11_CalcReportsTests
         File.Delete(written(0))
     End Sub
 
+    ' 11.3 0409664 report for a period: the checks pass, the period is calculated and the signatories are kept for
+    ' the next report. (The PTK PSD message of this form is not written here: Mono disables the form while the
+    ' question before it is open, and the period boxes clear themselves when disabled.)
+    <Fact>
+    Public Sub F664Report_CalculatesThePeriodAndKeepsTheSignatories()
+        Dim folder = Path.Combine(Path.GetTempPath(), "F664_RUN_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Dim protocols = gPathProtokol
+        Dim main = MainWindow()
+        gPathProtokol = folder
+        Using answers = New ModalAnswers().Answer(Of Frm664)(
+            Sub(f)
+                f.rbtnPeriod.Checked = True
+                f.tbD_BEG.Text = "01.04.2025"
+                f.tbD_END.Text = "30.04.2025"
+                f.chkXML_CB.Checked = False
+                f.chkPTK_PCD.Checked = False
+                f.tbPath.Text = folder
+                f.cmbFIO_ISPOLNITEL.Text = "Петров П.П."
+                f.tbDOL_BOSS.Text = "Председатель правления"
+                f.cmbFIO_BOSS.Text = "Иванов И.И."
+                f.tbDOL_ACC.Text = "Главный бухгалтер"
+                f.cmbFIO_ACC.Text = "Сидорова С.С."
+                f.tbTELEFON.Text = "100-00-00"
+                f.tbDATA.Text = "05.05.2025"
+                f.tbID_OTPRAVITEL.Text = "001"
+                f.tbID_POLUCHATEL.Text = "002"
+                f.tbBIK_OTPRAVITEL.Text = "044525000"
+                f.tbBIK_POLUCHATEL.Text = "044525001"
+                f.btnRun.PerformClick()
+            End Sub)
+            answers.Yes = True
+            Try
+                Run(main, "mnu664Report_Click")
+            Finally
+                CloseMainWindow()
+                gPathProtokol = protocols
+            End Try
+            Assert.True(answers.Texts.Any(Function(t) t.Contains("Отчёт по форме 0409664 сформирован")), String.Join(" | ", answers.Texts))
+        End Using
+        Directory.Delete(folder, True)
+        Assert.Equal("Иванов И.И.", GetPrivateIni(gAppName, gBANK_ID.ToString() & "_REPORT_664_OTV_FIO", gBCCASSETFileName))
+    End Sub
+
     ' 12.25-12.27 321-П monitoring: the grids' colour legends; the legend of the list not yet sent has only the
     ' colour of operations the system recommends.
     <Fact>
