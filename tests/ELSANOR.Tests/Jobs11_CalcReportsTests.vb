@@ -576,6 +576,37 @@ Public Class Jobs11_CalcReportsTests
         Assert.Equal("Иванов И.И.", GetPrivateIni(gAppName, gBANK_ID.ToString() & "_REPORT_664_OTV_FIO", gBCCASSETFileName))
     End Sub
 
+    ' 11.1 0409665: sections 1-3 calculated for the month and the head of the bank kept as a signatory of 0409665.
+    <Fact>
+    Public Sub F665Report_CalculatesTheMonthAndKeepsTheSignatory()
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().Answer(Of Frm665_2018)(
+            Sub(f)
+                f.cmbYear.Text = "2025"
+                f.cmbMonth.SelectedIndex = 4
+                f.chkCreateXml.Checked = False
+                f.chkCreatePrintForm.Checked = False
+                f.chkKLIKO.Checked = False
+                f.chkPTK_PCD.Checked = False
+                f.cmbH_FIO.Text = "Кузнецов К.К."
+                f.tbH_DOL.Text = "Председатель правления"
+                f.cmbE_FIO.Text = "Петров П.П."
+                f.tbE_DOL.Text = "Экономист"
+                f.tbE_TEL.Text = "100-00-00"
+                f.tbD_SIGN.Text = "05.06.2025"
+                f.btnMakeReport.PerformClick()
+            End Sub)
+            Try
+                Run(main, "mnuF665_Click")
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.True(answers.Texts.Count = 1 AndAlso answers.Texts(0).Contains("успешно сформирован"), String.Join(" | ", answers.Texts))
+        End Using
+        Dim saved = Rows(db.ConnectionString(), "UPOLNOMB_SELECT", "@FIO", "Кузнецов К.К.")
+        Assert.Contains(saved.Rows.Cast(Of DataRow)(), Function(r) CStr(r("PR_665")) = "*")
+    End Sub
+
     ' 12.25-12.27 321-П monitoring: the grids' colour legends; the legend of the list not yet sent has only the
     ' colour of operations the system recommends.
     <Fact>
