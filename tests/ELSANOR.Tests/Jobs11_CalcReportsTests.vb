@@ -391,6 +391,222 @@ Public Class Jobs11_CalcReportsTests
         Assert.Equal(New Object() {False, True, folder}, shownAgain)
     End Sub
 
+    ' 11.7 0409664 calculation details for a period: the payments of the chosen operation code are shown in the
+    ' section I details, with the period.
+    <Fact>
+    Public Sub F664Details_ShowsThePaymentsOfTheChosenCode()
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Детали»", "@NAMER_FOR_LIST", "ООО «Детали»")
+        Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@KODOP", "11100", "@N_REFER", "ПП-664-11100")
+        Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@KODOP", "10100", "@N_REFER", "ПП-664-10100")
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().Answer(Of Frm664DetailsCalc)(
+            Sub(f)
+                f.rbtnPeriod.Checked = True
+                f.tbD_BEG.Text = "01.03.2026"
+                f.tbD_END.Text = "31.03.2026"
+                f.cmbKODOP.Text = "11100"
+                f.btnRun.PerformClick()
+            End Sub)
+            Try
+                Run(main, "mnu664Details_Click")
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.True(answers.Texts.Count = 0, String.Join(" | ", answers.Texts))
+        End Using
+        Dim shown = ShownText()
+        CloseViewers()
+        Assert.Contains("F664_2_DETAILS_CALC_I", shown)
+        Assert.Contains("D_BEG_PERIOD = 01.03.2026", shown)
+        Assert.Contains("ПП-664-11100", shown)
+        Assert.DoesNotContain("ПП-664-10100", shown)
+    End Sub
+
+    ' 11.5 0409664 → export to KLIKO, for a period: each currency of the period's section I results is written with
+    ' its totals (the linked totals set) and balances, then its operation codes.
+    <Fact>
+    Public Sub F664ExportToKliko_WritesTheCurrenciesOfThePeriod()
+        Dim folder = Path.Combine(Path.GetTempPath(), "F664_KLIKO_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        ' What the period calculation leaves: one currency of section I and its operation code.
+        Rows(db.ConnectionString(), "F664_4_PERIOD_R1_INSERT", "@D_BEG", #3/1/2025#, "@D_END", #3/31/2025#, "@KVAL", "840", "@NAMEV", "Доллар США",
+             "@REST_BEGIN", 100D, "@REST_END", 150D, "@TOTAL_SUM_OUT", 20D, "@TOTAL_SUM_IN", 70D)
+        Rows(db.ConnectionString(), "F664_4_PERIOD_R1_KODOP_INSERT", "@D_BEG", #3/1/2025#, "@D_END", #3/31/2025#, "@KVAL", "840", "@KODOP", "11100",
+             "@SUM_OUT", 20D, "@SUM_IN", 70D)
+        Dim protocols = gPathProtokol
+        Dim main = MainWindow()
+        gPathProtokol = folder
+        Dim file = Path.Combine(folder, "F6640325.SAV")
+        Using answers = New ModalAnswers().Answer(Of Frm664_KLIKO)(
+            Sub(f)
+                f.rbtnPeriod.Checked = True
+                f.tbD_BEG.Text = "01.03.2025"
+                f.tbD_END.Text = "31.03.2025"
+                f.tbPath.Text = file
+                f.btnRun.PerformClick()
+            End Sub)
+            Try
+                Run(main, "mnu664ExportKLIKO_Click")
+            Finally
+                CloseMainWindow()
+                gPathProtokol = protocols
+            End Try
+            Assert.True(answers.Texts.Any(Function(t) t.Contains("Подготовка информации для отчёта по форме 0409664 выполнена")), String.Join(" | ", answers.Texts))
+        End Using
+        Dim lines = IO.File.ReadAllLines(file, Text.Encoding.GetEncoding(866))
+        Directory.Delete(folder, True)
+        Assert.Contains("""840"",""Доллар США"",""Всего"",""20.000"",""70.000"",""100.000"",""150.000"",""2"",""1"",""""", lines)
+        Assert.Contains("""840"","""",""11100"",""20.000"",""70.000"","""","""",""2"",""0"",""1""", lines)
+    End Sub
+
+    ' 11.11 0409402 → export to PTK PSD: the marked bank's attributes and the month's exported cells are written to the
+    ' exchange file.
+    <Fact>
+    Public Sub F402ExportToPtkPsd_WritesTheBanksCells()
+        Dim folder = Path.Combine(Path.GetTempPath(), "F402_PTK_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        ' What F402_EXPORT_PTK_PCD leaves for the bank and month: one cell of the report.
+        Rows(db.ConnectionString(), "F402_PTK_PCD_INSERT", "@UID", BCCAS.Current.User.UID, "@YEAR", "2025", "@MONTH", "08", "@DATE_OTCH", #9/1/2025#,
+             "@BIK", "044525000", "@KOD_ROW", "1", "@KOD_COLUMN", "3", "@DATA", "978")
+        Dim protocols = gPathProtokol
+        Dim main = MainWindow()
+        gPathProtokol = folder
+        Dim file = Path.Combine(folder, "F402.txt")
+        Using answers = New ModalAnswers().Answer(Of Frm402_PTK_PCD)(
+            Sub(f)
+                f.cmbYear.Text = "2025"
+                f.cmbMonth.SelectedIndex = 7
+                f.rbtnBIK.Checked = True
+                f.grdBANKS(0, 1) = True
+                f.tbRegN.Text = "1000"
+                f.tbPath.Text = file
+                f.btnRun.PerformClick()
+            End Sub)
+            answers.Yes = True
+            Try
+                Run(main, "mnu402ExportPTKPCD_Click")
+            Finally
+                CloseViewers()
+                CloseMainWindow()
+                gPathProtokol = protocols
+            End Try
+            Assert.True(answers.Texts.Any(Function(t) t.Contains("Для экспорта информации в программу ПТК ПСД сформирован файл")), String.Join(" | ", answers.Texts))
+        End Using
+        Dim lines = IO.File.ReadAllLines(file, Text.Encoding.GetEncoding(1251))
+        Directory.Delete(folder, True)
+        Assert.Contains(lines, Function(l) l.StartsWith("044525000" & vbTab) AndAlso l.Contains(vbTab & "regnom" & vbTab & "1000" & vbTab & "F402"))
+        Assert.Contains(lines, Function(l) l.StartsWith("044525000" & vbTab) AndAlso l.EndsWith(vbTab & "F402" & vbTab & "1" & vbTab & "3" & vbTab & "978" & vbTab & "$empty$"))
+    End Sub
+
+    ' 11.40 Additional: UK with violations of 173-ФЗ art. 19 p.1 item 1 to Excel: the chosen client's UK with their
+    ' linked violations and documents are laid out in the workbook shown.
+    <Fact>
+    Public Sub Violations173ToExcel_ListsTheClientsUK()
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Нарушения 173»", "@NAMER_FOR_LIST", "ООО «Нарушения 173»")
+        Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", "25010173/1000/0000/2/1", "@KVALK", "840")
+        Dim before = Directory.GetFiles(Path.GetTempPath(), "Книга*.xlsx").ToList()
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().Answer(Of FrmOTCHET_VIOLATIONS_173_19_1_EXCEL)(
+            Sub(f)
+                Pick(f.cmbResidents, "ООО «Нарушения 173»")
+                f.chk173_1_1.Checked = True
+                f.chk173_1_2.Checked = False
+                f.chkVSend.Checked = True
+                f.btnOpenInExcel.PerformClick()
+            End Sub)
+            Try
+                Run(main, "mnuVIOLATIONS_173_19_1_EXCEL_Click")
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.True(answers.Texts.Count = 0, String.Join(" | ", answers.Texts))
+        End Using
+        ' Other tests may show workbooks meanwhile: the one of this report lists the client's UK.
+        Dim written = Directory.GetFiles(Path.GetTempPath(), "Книга*.xlsx").Except(before).Where(
+            Function(f)
+                Using book As New ClosedXML.Excel.XLWorkbook(f)
+                    Return book.Worksheet(1).CellsUsed().Any(Function(c) c.GetString() = "25010173/1000/0000/2/1")
+                End Using
+            End Function).ToList()
+        Assert.Single(written)
+        File.Delete(written(0))
+    End Sub
+
+    ' 11.3 0409664 report for a period: the checks pass, the period is calculated and the signatories are kept for
+    ' the next report. (The PTK PSD message of this form is not written here: Mono disables the form while the
+    ' question before it is open, and the period boxes clear themselves when disabled.)
+    <Fact>
+    Public Sub F664Report_CalculatesThePeriodAndKeepsTheSignatories()
+        Dim folder = Path.Combine(Path.GetTempPath(), "F664_RUN_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Dim protocols = gPathProtokol
+        Dim main = MainWindow()
+        gPathProtokol = folder
+        Using answers = New ModalAnswers().Answer(Of Frm664)(
+            Sub(f)
+                f.rbtnPeriod.Checked = True
+                f.tbD_BEG.Text = "01.04.2025"
+                f.tbD_END.Text = "30.04.2025"
+                f.chkXML_CB.Checked = False
+                f.chkPTK_PCD.Checked = False
+                f.tbPath.Text = folder
+                f.cmbFIO_ISPOLNITEL.Text = "Петров П.П."
+                f.tbDOL_BOSS.Text = "Председатель правления"
+                f.cmbFIO_BOSS.Text = "Иванов И.И."
+                f.tbDOL_ACC.Text = "Главный бухгалтер"
+                f.cmbFIO_ACC.Text = "Сидорова С.С."
+                f.tbTELEFON.Text = "100-00-00"
+                f.tbDATA.Text = "05.05.2025"
+                f.tbID_OTPRAVITEL.Text = "001"
+                f.tbID_POLUCHATEL.Text = "002"
+                f.tbBIK_OTPRAVITEL.Text = "044525000"
+                f.tbBIK_POLUCHATEL.Text = "044525001"
+                f.btnRun.PerformClick()
+            End Sub)
+            answers.Yes = True
+            Try
+                Run(main, "mnu664Report_Click")
+            Finally
+                CloseMainWindow()
+                gPathProtokol = protocols
+            End Try
+            Assert.True(answers.Texts.Any(Function(t) t.Contains("Отчёт по форме 0409664 сформирован")), String.Join(" | ", answers.Texts))
+        End Using
+        Directory.Delete(folder, True)
+        Assert.Equal("Иванов И.И.", GetPrivateIni(gAppName, gBANK_ID.ToString() & "_REPORT_664_OTV_FIO", gBCCASSETFileName))
+    End Sub
+
+    ' 11.1 0409665: sections 1-3 calculated for the month and the head of the bank kept as a signatory of 0409665.
+    <Fact>
+    Public Sub F665Report_CalculatesTheMonthAndKeepsTheSignatory()
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().Answer(Of Frm665_2018)(
+            Sub(f)
+                f.cmbYear.Text = "2025"
+                f.cmbMonth.SelectedIndex = 4
+                f.chkCreateXml.Checked = False
+                f.chkCreatePrintForm.Checked = False
+                f.chkKLIKO.Checked = False
+                f.chkPTK_PCD.Checked = False
+                f.cmbH_FIO.Text = "Кузнецов К.К."
+                f.tbH_DOL.Text = "Председатель правления"
+                f.cmbE_FIO.Text = "Петров П.П."
+                f.tbE_DOL.Text = "Экономист"
+                f.tbE_TEL.Text = "100-00-00"
+                f.tbD_SIGN.Text = "05.06.2025"
+                f.btnMakeReport.PerformClick()
+            End Sub)
+            Try
+                Run(main, "mnuF665_Click")
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.True(answers.Texts.Count = 1 AndAlso answers.Texts(0).Contains("успешно сформирован"), String.Join(" | ", answers.Texts))
+        End Using
+        Dim saved = Rows(db.ConnectionString(), "UPOLNOMB_SELECT", "@FIO", "Кузнецов К.К.")
+        Assert.Contains(saved.Rows.Cast(Of DataRow)(), Function(r) CStr(r("PR_665")) = "*")
+    End Sub
+
     ' 12.25-12.27 321-П monitoring: the grids' colour legends; the legend of the list not yet sent has only the
     ' colour of operations the system recommends.
     <Fact>
