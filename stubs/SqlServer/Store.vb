@@ -192,7 +192,10 @@ Public Class SqlStore
                             Case "DELETE"
                                 t.Rows.Remove(r)
                             Case "CLOSE"
-                                If passed.ContainsKey("PR_CLOSE") Then r("PR_CLOSE") = passed("PR_CLOSE") : AddColumn(t, "PR_CLOSE")
+                                ' A closing keeps what it is given: the flag, or the date, basis and signers (UK_CLOSE).
+                                For Each kv In passed
+                                    If Not IsStatus(kv.Key) AndAlso Not kv.Key.Equals("UID", StringComparison.OrdinalIgnoreCase) Then r(kv.Key) = kv.Value : AddColumn(t, kv.Key)
+                                Next
                             Case "AUTHORISE"
                                 Dim authorised = passed.ContainsKey("AUTHORISE") AndAlso Not TypeOf passed("AUTHORISE") Is DBNull AndAlso TdsType.ToBool(passed("AUTHORISE"))
                                 r("D_AUTHORISE") = If(authorised, CObj(Now), DBNull.Value) : AddColumn(t, "D_AUTHORISE")

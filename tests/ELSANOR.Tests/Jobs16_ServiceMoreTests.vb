@@ -1,0 +1,60 @@
+' Group 16 of notes/jobs.md, the Service jobs Jobs16_ServiceTests.vb and Jobs16_MoreTests.vb leave, through the main
+' window's own menu handlers and the forms they open.
+
+<Collection("Database")>
+Public Class Jobs16_ServiceMoreTests
+    Private ReadOnly db As DatabaseFixture
+
+    Public Sub New(db As DatabaseFixture)
+        Me.db = db
+    End Sub
+
+    Private Function NewClient(prefix As String) As Tuple(Of Integer, String)
+        Dim name = "ООО «" & prefix & " " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
+        Return Tuple.Create(Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@TYPE", "U"), name)
+    End Function
+
+    ' 16.3 Mass deregistration: the chosen UK of the client is closed on the given date and basis, the other stays
+    ' registered, and a protocol of the run is written to the protocol folder.
+    <Fact>
+    Public Sub MassDeregistration_ClosesTheChosenUkAndWritesAProtocol()
+        Dim client = NewClient("Снятие")
+        Dim chosen = Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", client.Item1, "@NAMER", client.Item2, "@N_PS", "16030001/1481/0000/2/1", "@D_PS", New Date(2026, 2, 1), "@PRIZ_138", "2")
+        Dim kept = Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", client.Item1, "@NAMER", client.Item2, "@N_PS", "16030002/1481/0000/2/1", "@D_PS", New Date(2026, 2, 1), "@PRIZ_138", "2")
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "close_" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        Dim protocols = gPathProtokol
+        Dim main = MainWindow()
+        Try
+            gPathProtokol = folder
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmCloseAllPS)(
+                    Sub(f)
+                        f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(client.Item2)
+                        Run(f, "btnSelect_Click")
+                        f.gridPS.ChooseRow(f.gridPS.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PS_ID").Value) = chosen).Index, True)
+                        f.cmbO_CLOSE.Text = "6.1.1"
+                        f.tbD_CLOSE.Text = Format(gBaseDate, "dd.MM.yyyy")
+                        f.chkXML_VBK.Checked = False
+                        ' «Да» to go on; the closing question «Просмотреть протокол?» comes after the button is
+                        ' turned off, and is answered «Нет».
+                        AddHandler f.btnPrint.EnabledChanged, Sub() answers.Yes = False
+                        Run(f, "btnPrint_Click")
+                    End Sub)
+                Run(main, "mnuMassClose_Click")
+                Assert.True(answers.Texts.Any(Function(t) t.Contains("Снято с учета 1 из 1 УК.")), String.Join(" | ", answers.Texts))
+            End Using
+            Dim uk = Function(id As Integer) Rows(db.ConnectionString(), "UK_SELECT", "@PS_ID", id).Rows(0)
+            Assert.Equal(gBaseDate.Date, CDate(uk(chosen)("D_CLOSE")).Date)
+            Assert.Equal("6.1.1", uk(chosen)("O_CLOSE"))
+            Assert.True(IsDBNull(uk(kept)("D_CLOSE")))
+            Dim protocol = IO.File.ReadAllText(IO.Directory.GetFiles(folder, "Протокол массового снятия с учета от *.txt").Single(), Text.Encoding.Default)
+            Assert.Contains("16030001/1481/0000/2/1", protocol)
+            Assert.DoesNotContain("16030002/1481/0000/2/1", protocol)
+        Finally
+            CloseMainWindow()
+            gPathProtokol = protocols
+            IO.Directory.Delete(folder, True)
+        End Try
+    End Sub
+End Class
