@@ -86,6 +86,8 @@ Public Class SqlStore
         SyncLock gate
             Dim res As New CallResult()
             If name = "RESIDENTS_MOVE_REKVIZIT_TO_UK" Then Return MoveRequisitesToUK(args)
+            If name = "COUNT_INF" Then Return CountInf(args)
+            If name = "RESIDENTS_MOVE" OrElse name = "PS_MOVE" OrElse name = "DOGOVOR_MOVE" Then Return MoveToClient(args)
             If name = "EXPORT_TO_SELNEZO" OrElse name.EndsWith("_CHECK_BEFORE_EXPORT_TO_SELNEZO") Then Return ExportToClient(name, args)
             If CallFunction(name, args, res) Then Return res
             If name = "DOCUMENTS_CLOSE_OPEN" Then Return CloseOpenDocuments(args)
@@ -533,6 +535,54 @@ Public Class SqlStore
         rs.Rows.Add(New Object() {0})
         res.Sets.Add(rs)
         res.Outputs("UCOUNT") = count
+        Return res
+    End Function
+
+    ''' <summary>COUNT_INF: how many records of each kind client @RESIDENT_ID has, each COUNT_<TABLE>[_ALL|_ROWS] counting
+    ''' the client's rows of that table (_PS those under a UK, _NO_PS the others); a kind not kept here counts 0.</summary>
+    Private Function CountInf(args As List(Of SqlArg)) As CallResult
+        Dim client = Normal(args.First(Function(a) a.Name.Equals("RESIDENT_ID", StringComparison.OrdinalIgnoreCase)).Value)
+        Dim rs As New ResultSet()
+        rs.Columns.AddRange(procs("COUNT_INF").Sets(0))
+        rs.Rows.Add(rs.Columns.Select(Function(c) CObj(CountOf(c.Substring("COUNT_".Length), client))).ToArray())
+        Dim res As New CallResult()
+        res.Sets.Add(rs)
+        Return res
+    End Function
+
+    Private Function CountOf(kind As String, client As String) As Integer
+        Dim underUk As Boolean? = Nothing
+        If kind.EndsWith("_NO_PS") Then underUk = False : kind = kind.Substring(0, kind.Length - 6)
+        If kind.EndsWith("_PS") AndAlso kind <> "PS" Then underUk = True : kind = kind.Substring(0, kind.Length - 3)
+        For Each suffix In {"_ALL", "_ROWS"}
+            If kind.EndsWith(suffix) Then kind = kind.Substring(0, kind.Length - suffix.Length)
+        Next
+        Dim t As Table = Nothing
+        If Not tables.TryGetValue(kind, t) Then Return 0
+        Return t.Rows.Where(Function(r) Normal(Cell(r, "RESIDENT_ID")) = client AndAlso
+                                 (Not underUk.HasValue OrElse underUk.Value <> TypeOf Cell(r, "PS_ID") Is DBNull)).Count()
+    End Function
+
+    ''' <summary>RESIDENTS_MOVE, PS_MOVE, DOGOVOR_MOVE: the records of client @RESIDENT_ID_FROM (with @PS_ID_FROM or
+    ''' @DOG_ID_FROM only those of that UK or contract) pass to client @RESIDENT_ID_TO; the client's own row stays.</summary>
+    Private Function MoveToClient(args As List(Of SqlArg)) As CallResult
+        Dim passed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+        For Each a In args
+            passed(a.Name) = a.Value
+        Next
+        Dim only = passed.Keys.FirstOrDefault(Function(k) k.EndsWith("_ID_FROM", StringComparison.OrdinalIgnoreCase) AndAlso Not k.Equals("RESIDENT_ID_FROM", StringComparison.OrdinalIgnoreCase))
+        For Each kv In tables.Where(Function(x) Not x.Key.Equals("RESIDENTS", StringComparison.OrdinalIgnoreCase))
+            For Each r In kv.Value.Rows.Where(Function(x) Normal(Cell(x, "RESIDENT_ID")) = Normal(passed("RESIDENT_ID_FROM")) AndAlso
+                                                   (only Is Nothing OrElse Normal(Cell(x, only.Substring(0, only.Length - 5))) = Normal(passed(only))))
+                r("RESIDENT_ID") = passed("RESIDENT_ID_TO")
+            Next
+        Next
+        Save()
+        Dim res As New CallResult()
+        Dim rs As New ResultSet()
+        rs.Columns.Add("RC")
+        rs.Rows.Add(New Object() {0})
+        res.Sets.Add(rs)
         Return res
     End Function
 

@@ -57,4 +57,51 @@ Public Class Jobs16_ServiceMoreTests
             IO.Directory.Delete(folder, True)
         End Try
     End Sub
+    ' 16.14 Transfer of all information from one client to another: the first client's UK and payment pass to the
+    ' second, whose name the protocol of the transfer names.
+    <Fact>
+    Public Sub TransferBetweenClients_MovesTheRecordsToTheOtherClient()
+        Dim from = NewClient("Отдаёт"), [to] = NewClient("Принимает")
+        Dim uk = Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", from.Item1, "@N_PS", "16140001/1481/0000/2/1", "@D_PS", New Date(2026, 2, 1))
+        Dim paid = Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", from.Item1, "@PS_ID", uk, "@N_REFER", "1614")
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "move_" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        Dim protocols = gPathProtokol
+        Dim context = Threading.SynchronizationContext.Current
+        Dim main = MainWindow()
+        Try
+            gPathProtokol = folder
+            ' The background transfer reports its end to the window thread, as under the program's message loop.
+            Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmTransferInformationCl_to_Cl)(
+                    Sub(f)
+                        f.cmbResidentsFrom.SelectedValue = from.Item1
+                        f.cmbResidentsTo.SelectedValue = [to].Item1
+                        Run(f, "btnTransfer_Click")
+                    End Sub)
+                ' The transfer runs in the background under the progress window, which its end closes.
+                answers.Answer(Of FrmProcess)(
+                    Sub(p)
+                        Dim until = Now.AddSeconds(5)
+                        Do While Not p.IsDisposed AndAlso p.Visible AndAlso Now < until
+                            Application.DoEvents()
+                            Threading.Thread.Sleep(10)
+                        Loop
+                        If Not p.IsDisposed Then p.DialogResult = DialogResult.OK
+                    End Sub)
+                Run(main, "mnuTransferBetweenClients_Click")
+                Assert.True(answers.Texts.Any(Function(t) t.Contains("Перенос информации от Клиента к Клиенту выполнен.")), String.Join(" | ", answers.Texts))
+            End Using
+            Assert.Equal([to].Item1, CInt(Rows(db.ConnectionString(), "UK_SELECT", "@PS_ID", uk).Rows(0)("RESIDENT_ID")))
+            Assert.Equal([to].Item1, CInt(Rows(db.ConnectionString(), "OPLATA_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CInt(r("OPL_ID")) = paid)("RESIDENT_ID")))
+            Dim protocol = IO.File.ReadAllText(IO.Directory.GetFiles(folder, "Протокол переноса информации от *.txt").Single(), Text.Encoding.GetEncoding(1251))
+            Assert.Contains("Клиент Банка, к  которому переносится информация : " & [to].Item2, protocol)
+        Finally
+            CloseMainWindow()
+            Threading.SynchronizationContext.SetSynchronizationContext(context)
+            gPathProtokol = protocols
+            IO.Directory.Delete(folder, True)
+        End Try
+    End Sub
 End Class
