@@ -1,5 +1,6 @@
 ' Jobs of groups 11 and 14 left over by the earlier helpers: the 0409664 comparison with the fixed periods and the
 ' 172-У receipts of the messages, each opened as its menu opens it and checked on its effect.
+Imports System.IO
 Imports System.Reflection
 
 <Collection("Database")>
@@ -40,5 +41,44 @@ Public Class Jobs11_12LastTests
             Assert.True(answers.Texts.Count = 1 AndAlso answers.Texts(0).Contains("Различий не найдено."), String.Join(" | ", answers.Texts))
         End Using
         Assert.Empty(Rows(db.ConnectionString(), "F664_4_COMPARE_RESULTS_SELECT", "@UID", uid).Rows)
+    End Sub
+
+    ' 14.18 172-У: «Приём квитанций о принятии (непринятии) ЭС»: the receipt of the folder is listed, taken, and marks
+    ' its own message (by the message's file name) accepted, with the receipt kept; the receipt moves into the dated
+    ' subfolder and the other message of the archive stays as it was.
+    <Fact>
+    Public Sub GasMessageReceipts_MarkTheirMessageAccepted()
+        ReadBCCASSET()
+        Dim fileId = CInt(Date.Now.Ticks Mod 100000) + 700000
+        Dim tail = (Date.Now.Ticks Mod 9000 + 1000).ToString()
+        Dim es = "ON_GAS_" & tail & ".xml", other = "ON_GAS_" & tail & "_2.xml"
+        Rows(db.ConnectionString(), "U172_ES_DETAILS_INSERT", "@FILE_ID", fileId, "@RESIDENT_ID", 1, "@PS_ID", 1, "@N_PS", "24030001/1000/0000/1/1",
+             "@D_ES", #3/5/2024#, "@SIZE_ES", 2048, "@ND", es)
+        Rows(db.ConnectionString(), "U172_ES_DETAILS_INSERT", "@FILE_ID", fileId, "@RESIDENT_ID", 1, "@PS_ID", 2, "@N_PS", "24030002/1000/0000/1/1",
+             "@D_ES", #3/5/2024#, "@SIZE_ES", 1024, "@ND", other)
+        Dim kvitDir = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "kvit172_" & Guid.NewGuid().ToString("N"))).FullName
+        Dim receipt = "FBK24030001_1000_0000_1_1_" & gBankRegNumber.Replace("/", "_") & tail
+        File.WriteAllText(Path.Combine(kvitDir, receipt), "<?xml version=""1.0"" encoding=""utf-8""?><KVIT><ES>" & es & "</ES><REZ_ES>ЭС принято</REZ_ES>" &
+                          "<DATE_ES>05/03/2024</DATE_ES><TIME_ES>09:30:00</TIME_ES><DATE_KVIT>06/03/2024</DATE_KVIT><TIME_KVIT>11:15:00</TIME_KVIT>" &
+                          "<SIZE_ES>2048</SIZE_ES><OPER>Петрова</OPER><TEL_OPER>200</TEL_OPER></KVIT>", New Text.UTF8Encoding(False))
+        Dim main = MainWindow()
+        Dim kept = Common.gPathToES172U_KVIT
+        Common.gPathToES172U_KVIT = kvitDir
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm172U_ES_KVIT)(Sub(f) f.btnSaveKvitok.PerformClick())
+                Run(main, "mnu172U_ES_Kvit_Click")
+                Assert.True(answers.Texts.Count = 1 AndAlso answers.Texts(0).Contains("Приём квитанций осуществлён успешно."), String.Join(" | ", answers.Texts))
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathToES172U_KVIT = kept
+        End Try
+        Dim details = Rows(db.ConnectionString(), "U172_ES_DETAILS_SELECT_BY_FILE_ID", "@FILE_ID", fileId).Rows.Cast(Of DataRow).ToList()
+        Dim taken = details.Single(Function(r) r("ND").ToString() = es)
+        Assert.Equal("0", taken("STATUS_CHECK").ToString())
+        Assert.Equal(#3/6/2024 11:15:00 AM#, CDate(taken("D_REPLY")))
+        Assert.Equal(receipt, taken("REPLY_FILENAME").ToString())
+        Assert.True(TypeOf details.Single(Function(r) r("ND").ToString() = other)("D_REPLY") Is DBNull)
+        Assert.True(File.Exists(Path.Combine(kvitDir, Date.Today.ToString("dd.MM.yyyy"), receipt)))
     End Sub
 End Class
