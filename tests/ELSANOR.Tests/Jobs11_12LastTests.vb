@@ -1,0 +1,84 @@
+' Jobs of groups 11 and 14 left over by the earlier helpers: the 0409664 comparison with the fixed periods and the
+' 172-У receipts of the messages, each opened as its menu opens it and checked on its effect.
+Imports System.IO
+Imports System.Reflection
+
+<Collection("Database")>
+Public Class Jobs11_12LastTests
+    Private ReadOnly db As DatabaseFixture
+
+    Public Sub New(db As DatabaseFixture)
+        Me.db = db
+    End Sub
+
+    ' 11.8 0409664 → «Выявление предыдущих отчётных периодов, в которых произошли изменения»: the journal lists the
+    ' fixed period; marked and compared, the previous comparison is cleared, the period recalculated and compared, and
+    ' with nothing changed the program says so.
+    <Fact>
+    Public Sub F664Compare_ListsTheFixedPeriodAndComparesTheMarkedOne()
+        Dim uid = BCCAS.Current.User.UID
+        Rows(db.ConnectionString(), "F664_4_R1_FIX_INSERT", "@UID", uid, "@MARK", False, "@DATE_FIX", New Date(2024, 6, 3),
+             "@YEAR", "2024", "@MONTH", "05", "@N_SET", "001", "@FIO", "Иванов И.И.", "@DEL_FLAG", False)
+        Rows(db.ConnectionString(), "F664_4_COMPARE_RESULTS_INSERT", "@UID", uid, "@YEAR", "2024", "@MONTH", "04")
+        Dim listed As New List(Of String)
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().Answer(Of Frm664CalcAmountPrevMonth)(
+            Sub(f)
+                Dim dt = CType(f.Grid.DataSource, DataSet).Tables("F664_FIX")
+                For Each r As DataRow In dt.Rows
+                    listed.Add(r("YEAR").ToString() & "/" & r("MONTH").ToString())
+                Next
+                Dim row = dt.Rows.Cast(Of DataRow)().ToList().FindIndex(Function(r) r("YEAR").ToString() = "2024" AndAlso r("MONTH").ToString() = "05")
+                dt.Rows(row)("MARK") = True
+                Run(f, "BtnCompare_Click")
+            End Sub)
+            Try
+                Run(main, "mnu664Compare_Click")
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.Contains("2024/05", listed)
+            Assert.True(answers.Texts.Count = 1 AndAlso answers.Texts(0).Contains("Различий не найдено."), String.Join(" | ", answers.Texts))
+        End Using
+        Assert.Empty(Rows(db.ConnectionString(), "F664_4_COMPARE_RESULTS_SELECT", "@UID", uid).Rows)
+    End Sub
+
+    ' 14.18 172-У: «Приём квитанций о принятии (непринятии) ЭС»: the receipt of the folder is listed, taken, and marks
+    ' its own message (by the message's file name) accepted, with the receipt kept; the receipt moves into the dated
+    ' subfolder and the other message of the archive stays as it was.
+    <Fact>
+    Public Sub GasMessageReceipts_MarkTheirMessageAccepted()
+        ReadBCCASSET()
+        Dim fileId = CInt(Date.Now.Ticks Mod 100000) + 700000
+        Dim tail = (Date.Now.Ticks Mod 9000 + 1000).ToString()
+        Dim es = "ON_GAS_" & tail & ".xml", other = "ON_GAS_" & tail & "_2.xml"
+        Rows(db.ConnectionString(), "U172_ES_DETAILS_INSERT", "@FILE_ID", fileId, "@RESIDENT_ID", 1, "@PS_ID", 1, "@N_PS", "24030001/1000/0000/1/1",
+             "@D_ES", #3/5/2024#, "@SIZE_ES", 2048, "@ND", es)
+        Rows(db.ConnectionString(), "U172_ES_DETAILS_INSERT", "@FILE_ID", fileId, "@RESIDENT_ID", 1, "@PS_ID", 2, "@N_PS", "24030002/1000/0000/1/1",
+             "@D_ES", #3/5/2024#, "@SIZE_ES", 1024, "@ND", other)
+        Dim kvitDir = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "kvit172_" & Guid.NewGuid().ToString("N"))).FullName
+        Dim receipt = "FBK24030001_1000_0000_1_1_" & gBankRegNumber.Replace("/", "_") & tail
+        File.WriteAllText(Path.Combine(kvitDir, receipt), "<?xml version=""1.0"" encoding=""utf-8""?><KVIT><ES>" & es & "</ES><REZ_ES>ЭС принято</REZ_ES>" &
+                          "<DATE_ES>05/03/2024</DATE_ES><TIME_ES>09:30:00</TIME_ES><DATE_KVIT>06/03/2024</DATE_KVIT><TIME_KVIT>11:15:00</TIME_KVIT>" &
+                          "<SIZE_ES>2048</SIZE_ES><OPER>Петрова</OPER><TEL_OPER>200</TEL_OPER></KVIT>", New Text.UTF8Encoding(False))
+        Dim main = MainWindow()
+        Dim kept = Common.gPathToES172U_KVIT
+        Common.gPathToES172U_KVIT = kvitDir
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm172U_ES_KVIT)(Sub(f) f.btnSaveKvitok.PerformClick())
+                Run(main, "mnu172U_ES_Kvit_Click")
+                Assert.True(answers.Texts.Count = 1 AndAlso answers.Texts(0).Contains("Приём квитанций осуществлён успешно."), String.Join(" | ", answers.Texts))
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathToES172U_KVIT = kept
+        End Try
+        Dim details = Rows(db.ConnectionString(), "U172_ES_DETAILS_SELECT_BY_FILE_ID", "@FILE_ID", fileId).Rows.Cast(Of DataRow).ToList()
+        Dim taken = details.Single(Function(r) r("ND").ToString() = es)
+        Assert.Equal("0", taken("STATUS_CHECK").ToString())
+        Assert.Equal(#3/6/2024 11:15:00 AM#, CDate(taken("D_REPLY")))
+        Assert.Equal(receipt, taken("REPLY_FILENAME").ToString())
+        Assert.True(TypeOf details.Single(Function(r) r("ND").ToString() = other)("D_REPLY") Is DBNull)
+        Assert.True(File.Exists(Path.Combine(kvitDir, Date.Today.ToString("dd.MM.yyyy"), receipt)))
+    End Sub
+End Class
