@@ -87,6 +87,8 @@ Public Class SqlStore
             Dim res As New CallResult()
             If name = "RESIDENTS_MOVE_REKVIZIT_TO_UK" Then Return MoveRequisitesToUK(args)
             If name = "COUNT_INF" Then Return CountInf(args)
+            ' A line of a text file loaded (RESIDENTS_LOAD_FROM_CSV, LOG_IN_OUT_LOAD_FROM_CSV) is a new row of its table.
+            If name.EndsWith("_LOAD_FROM_CSV") Then name = name.Substring(0, name.Length - "_LOAD_FROM_CSV".Length) & "_INSERT"
             If name = "RESIDENTS_MOVE" OrElse name = "PS_MOVE" OrElse name = "DOGOVOR_MOVE" Then Return MoveToClient(args)
             If name = "EXPORT_TO_SELNEZO" OrElse name.EndsWith("_CHECK_BEFORE_EXPORT_TO_SELNEZO") Then Return ExportToClient(name, args)
             If CallFunction(name, args, res) Then Return res

@@ -104,4 +104,37 @@ Public Class Jobs16_ServiceMoreTests
             IO.Directory.Delete(folder, True)
         End Try
     End Sub
+    ' 16.15 Loading clients from a text file: the file's line becomes a client of the bank, and the protocol, written
+    ' beside the file, counts it loaded.
+    <Fact>
+    Public Sub LoadClientsFromTextFile_AddsTheClientAndWritesAProtocol()
+        Dim name = "ООО Из файла " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "csv_" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        Dim fields = Enumerable.Repeat("", 25).ToArray()
+        fields(0) = "CSV-1615" : fields(1) = name : fields(3) = "7701001615" : fields(21) = "U" : fields(22) = "1" : fields(23) = "643"
+        Dim main = MainWindow()
+        Try
+            ' In the encoding the loading settings name (16.16).
+            IO.File.WriteAllText(IO.Path.Combine(folder, "RESIDENT.D"), String.Join("#", fields) & vbCrLf, Text.Encoding.GetEncoding(If(gCSVFormatFile = "Windows", 1251, 866)))
+            Using answers = New ModalAnswers().Answer(Of FrmImportCSV)(
+                Sub(f)
+                    ' The file as the file dialog gives it, in the program's own form of path.
+                    f.TBoxFileName.Text = folder & "\RESIDENT.D"
+                    f.OFD.FileName = f.TBoxFileName.Text
+                    Run(f, "BtnRun_Click")
+                End Sub)
+                Run(main, "mnuCSVLoadResident_Click")
+                Assert.Empty(answers.Texts)
+            End Using
+            Dim protocol = IO.File.ReadAllText(IO.Path.Combine(folder, "ProtokolCSV.txt"), Text.Encoding.Default)
+            Assert.Contains("Всего записей 1 Успешно обработано 1 Отвергнуто 0", protocol)
+            Dim all = Rows(db.ConnectionString(), "RESIDENTS_SELECT").Rows.Cast(Of DataRow)
+            Dim loaded = all.Single(Function(r) r("NAMER").ToString() = name)
+            Assert.Equal("7701001615", loaded("INN"))
+        Finally
+            CloseMainWindow()
+            IO.Directory.Delete(folder, True)
+        End Try
+    End Sub
 End Class
