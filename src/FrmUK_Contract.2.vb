@@ -135,11 +135,10 @@ Partial Public Class FrmUK_Contract
         ' selects index 1 and a stored 1 selects index 2.
         cmbP_PRIZ_CREDITOR.SelectedIndex = If(Not IsDBNull(row("P_PRIZ_CREDITOR")), CInt(row("P_PRIZ_CREDITOR") + 1), 0)
 
-        ' Both combos are matched against the same P_KODS value, the first by its Value column and
-        ' the second by KODS_NAME. Items must be DataRowView, which means the combos are bound to
+        ' Both combos are matched against the same P_KODS value by their KOD column. Items must be DataRowView, which means the combos are bound to
         ' a table. FirstOrDefault gives Nothing on no match, and that clears the selection.
-        cmbP_KODS.SelectedItem = cmbP_KODS.Items.Cast(Of DataRowView).FirstOrDefault(Function(i) CType(i.Row, DataRow)("Value").ToString() = row("P_KODS").ToString())
-        cmbP_KODS_Name.SelectedItem = cmbP_KODS_Name.Items.Cast(Of DataRowView).FirstOrDefault(Function(i) CType(i.Row, DataRow)("KODS_NAME").ToString() = row("P_KODS").ToString())
+        cmbP_KODS.SelectedItem = cmbP_KODS.Items.Cast(Of DataRowView).FirstOrDefault(Function(i) CType(i.Row, DataRow)("KOD").ToString() = row("P_KODS").ToString())
+        cmbP_KODS_Name.SelectedItem = cmbP_KODS_Name.Items.Cast(Of DataRowView).FirstOrDefault(Function(i) CType(i.Row, DataRow)("KOD").ToString() = row("P_KODS").ToString())
 
         ' Any non-null value ticks the box.
         chkPRIZ_NOT_USE.Checked = Not IsDBNull(row("PRIZ_NOT_USE"))

@@ -23,6 +23,8 @@ Public Class SqlStore
         Public Sets As New List(Of List(Of String))
         ''' <summary>Result columns given as NAME=COLUMN: the column of the table the name answers.</summary>
         Public Aliases As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
+        ''' <summary>A later set written TABLE/COLUMN:first,...: the rows of TABLE whose COLUMN is that of a selected row.</summary>
+        Public Links As New Dictionary(Of Integer, String())
     End Class
 
     Private Class Table
@@ -47,6 +49,9 @@ Public Class SqlStore
             Dim p As New ProcInfo With {.Table = f(1), .Key = f(2)}
             If f.Length > 3 AndAlso f(3) <> "" Then
                 For Each part In f(3).Split("|"c)
+                    If part.Split(","c)(0).Contains(":") Then
+                        p.Links(p.Sets.Count) = part.Substring(0, part.IndexOf(":"c)).Split("/"c) : part = part.Substring(part.IndexOf(":"c) + 1)
+                    End If
                     p.Sets.Add(part.Split(","c).Where(Function(x) x <> "").Select(Function(x) x.Split("="c)(0)).ToList())
                     For Each spec In part.Split(","c).Where(Function(x) x.Contains("="))
                         p.Aliases(spec.Split("="c)(0)) = spec.Split("="c)(1)
@@ -227,7 +232,16 @@ Public Class SqlStore
                 Dim cols = If(info.Sets(s).Count > 0, info.Sets(s), New List(Of String) From {"RC"})
                 Dim rs As New ResultSet()
                 rs.Columns.AddRange(cols)
-                If selected IsNot Nothing AndAlso info.Table <> "" Then
+                If selected IsNot Nothing AndAlso info.Links.ContainsKey(s) Then
+                    ' A set of another table: its rows that belong to the selected ones (a UK's transfers, re-registrations, ...).
+                    Dim link = info.Links(s), lt As Table = Nothing
+                    Dim owners = selected.Select(Function(r) Normal(Cell(r, link(1)))).Where(Function(v) v <> ChrW(0)).ToList()
+                    If tables.TryGetValue(link(0), lt) Then
+                        For Each r In lt.Rows.Where(Function(x) owners.Contains(Normal(Cell(x, link(1)))))
+                            rs.Rows.Add(cols.Select(Function(c) Cell(r, c)).ToArray())
+                        Next
+                    End If
+                ElseIf selected IsNot Nothing AndAlso info.Table <> "" Then
                     ' A procedure whose line names its table answers each set from the same rows (linked sets, row by row).
                     For Each r In selected
                         rs.Rows.Add(cols.Select(Function(c) Cell(r, c)).ToArray())

@@ -1,0 +1,51 @@
+' Group 6: the editors of registered contracts (УК) and deal passports (ПС), opened from the list window FrmMDI_UK.
+
+<Collection("Database")>
+Public Class Jobs06_UkEditorsTests
+    Private ReadOnly db As DatabaseFixture
+
+    Public Sub New(db As DatabaseFixture)
+        Me.db = db
+    End Sub
+
+    ''' <summary>The client typed a legal entity, as the client card saves it; a registered contract of it (PRIZ_138 "2" the
+    ''' 181-И form, "1" the 138-И passport, "" the 117-И one).</summary>
+    Private Shared Function Registered(jobs As DocumentJobs, nPS As String, Optional priz138 As String = "2", Optional isContract As Integer = 1) As Integer
+        jobs.Rows("RESIDENTS_UPDATE", "@RESIDENT_ID", jobs.ResidentID, "@TYPE", "U", "@DGR", New Date(2010, 1, 15))
+        Return jobs.Insert("UK_INSERT", "@PS_ID", "@RESIDENT_ID", jobs.ResidentID, "@N_PS", nPS, "@D_PS", New Date(2024, 2, 1),
+                           "@PRIZ_138", priz138, "@IS_CONTRACT", isContract, "@NAMEB_OFORM", "АО «Банк»", "@NAMER", "ООО «Документы»", "@OGRN", "1027700000001", "@INN", "7700000001", "@KPP", "770001001", "@DOG_ID", 1, "@DOG_NPP", 1, "@DGR", New Date(2010, 1, 15))
+    End Function
+
+    Private Shared Function Field(frm As Form, name As String) As Control
+        Return CType(frm.GetType().GetProperty(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(frm), Control)
+    End Function
+
+    ''' <summary>«Сохранить» pressed on the card (after the step that opened it, so its message boxes are answered), then the card closed.</summary>
+    Private Shared Sub Saving(card As Form)
+        card.BeginInvoke(New MethodInvoker(Sub()
+                                        Try
+                                            DocumentJobs.Handler(card, "btnSave_Click", card, EventArgs.Empty)
+                                        Finally
+                                            card.Close()
+                                        End Try
+                                    End Sub))
+    End Sub
+
+    <Fact>
+    Public Sub EditRegisteredContract_SavesTheCardsChange() ' 6.4
+        Using jobs As New DocumentJobs(db)
+            Dim a = Registered(jobs, "24020001/1481/0000/1/1")
+            Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+
+            jobs.Driving(Of FrmUK_Contract)(Sub() frm.Edit(),
+                Sub(card)
+                    Field(card, "tbPRIM").Text = "изменено"
+                    Saving(card)
+                End Sub, DialogResult.Yes)
+
+            Assert.Equal("Изменения внесены в базу данных.", jobs.Messages.Last())
+            Assert.Equal("изменено", CStr(jobs.Rows("UK_SELECT", "@PS_ID", a).Rows(0)("PRIM")))
+        End Using
+    End Sub
+
+End Class
