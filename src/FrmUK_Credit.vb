@@ -55,18 +55,16 @@ Partial Public Class FrmUK_Credit
 #End Region
 #Region "MOD"
     ''' <summary>
-    ''' This list has no initializer, so Add on it throws until an instance is created. List(Of
-    ''' Integer) keeps duplicates and insertion order. The same id added twice stays in the list
-    ''' twice.
+    ''' List(Of Integer) keeps duplicates and insertion order. The same id added twice stays in
+    ''' the list twice.
     ''' </summary>
-    Dim listDeleteMOD_ID As List(Of Integer)
+    Dim listDeleteMOD_ID As New List(Of Integer)
 #End Region
 #Region "THIRD_PARTY"
     ''' <summary>
-    ''' This list follows the same rules as the list above: no instance until one is created,
-    ''' duplicates kept, order preserved.
+    ''' This list follows the same rules as the list above: duplicates kept, order preserved.
     ''' </summary>
-    Dim listDeletePS_THIRD_PARTY_ID As List(Of Integer)
+    Dim listDeletePS_THIRD_PARTY_ID As New List(Of Integer)
 #End Region
 #Region "Открытие табов"
     ''' <summary>

@@ -13,7 +13,7 @@ Public Class Jobs06_UkEditorsTests
     Private Shared Function Registered(jobs As DocumentJobs, nPS As String, Optional priz138 As String = "2", Optional isContract As Integer = 1) As Integer
         jobs.Rows("RESIDENTS_UPDATE", "@RESIDENT_ID", jobs.ResidentID, "@TYPE", "U", "@DGR", New Date(2010, 1, 15))
         Return jobs.Insert("UK_INSERT", "@PS_ID", "@RESIDENT_ID", jobs.ResidentID, "@N_PS", nPS, "@D_PS", New Date(2024, 2, 1),
-                           "@PRIZ_138", priz138, "@IS_CONTRACT", isContract, "@NAMEB_OFORM", "АО «Банк»", "@NAMER", "ООО «Документы»", "@OGRN", "1027700000001", "@INN", "7700000001", "@KPP", "770001001", "@DOG_ID", 1, "@DOG_NPP", 1, "@DGR", New Date(2010, 1, 15))
+                           "@PRIZ_138", priz138, "@IS_CONTRACT", isContract, "@NAMEB_OFORM", "АО «Банк»", "@NAMER", "ООО «Документы»", "@OGRN", "1027700000001", "@INN", "7700000001", "@KPP", "770001001", "@DOG_ID", 1, "@DOG_NPP", 1, "@DGR", New Date(2010, 1, 15), "@P_KODS", "840")
     End Function
 
     Private Shared Function Field(frm As Form, name As String) As Control
@@ -45,6 +45,30 @@ Public Class Jobs06_UkEditorsTests
 
             Assert.Equal("Изменения внесены в базу данных.", jobs.Messages.Last())
             Assert.Equal("изменено", CStr(jobs.Rows("UK_SELECT", "@PS_ID", a).Rows(0)("PRIM")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RecommendCreditAgreementFor4512U_SetsAndClearsTheMark() ' 6.8
+        Using jobs As New DocumentJobs(db)
+            Dim a = Registered(jobs, "24020001/1481/0000/2/1", isContract:=0)
+            Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+            Dim marked As Object = Nothing
+
+            jobs.Driving(Of FrmUK_Credit)(Sub() frm.Edit(),
+                Sub(card) card.BeginInvoke(New MethodInvoker(Sub()
+                                                                 Try
+                                                                     DocumentJobs.Handler(card, "btn4512Rec_Click", card, EventArgs.Empty)
+                                                                     marked = jobs.Rows("UK_SELECT", "@PS_ID", a).Rows(0)("D_REC_SEND_FTS")
+                                                                     DocumentJobs.Handler(card, "btn4512Clear_Click", card, EventArgs.Empty)
+                                                                 Finally
+                                                                     card.Close()
+                                                                 End Try
+                                                             End Sub)))
+
+            Assert.Equal({"УК успешно рекомендован к передаче в рамках 4512-У.", "Информация о рекомендации к передаче в рамках 4512-У успешно удалена."}, jobs.Messages)
+            Assert.Equal(Common.gBaseDate.Date, CDate(marked).Date)
+            Assert.True(IsDBNull(jobs.Rows("UK_SELECT", "@PS_ID", a).Rows(0)("D_REC_SEND_FTS")))
         End Using
     End Sub
 
