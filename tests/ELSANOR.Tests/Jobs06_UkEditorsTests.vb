@@ -26,7 +26,7 @@ Public Class Jobs06_UkEditorsTests
                                         Try
                                             DocumentJobs.Handler(card, "btnSave_Click", card, EventArgs.Empty)
                                         Finally
-                                            card.Close()
+                                            If Not card.IsDisposed Then card.Close()
                                         End Try
                                     End Sub))
     End Sub
