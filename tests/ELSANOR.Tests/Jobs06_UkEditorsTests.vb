@@ -20,15 +20,26 @@ Public Class Jobs06_UkEditorsTests
         Return CType(frm.GetType().GetProperty(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(frm), Control)
     End Function
 
-    ''' <summary>«Сохранить» pressed on the card (after the step that opened it, so its message boxes are answered), then the card closed.</summary>
+    ''' <summary>A step of the user on the open card, once its own message boxes (while it loads) are answered; then the card closed.</summary>
+    Private Shared Sub OnCard(card As Form, work As System.Action)
+        Dim later As New Timer With {.Interval = 100}
+        AddHandler later.Tick,
+            Sub()
+                If Not card.Modal OrElse Application.OpenForms.Cast(Of Form).Any(Function(f) f.GetType().Name = "MessageBoxForm") Then Return
+                later.Stop()
+                later.Dispose()
+                Try
+                    work()
+                Finally
+                    If Not card.IsDisposed Then card.Close()
+                End Try
+            End Sub
+        later.Start()
+    End Sub
+
+    ''' <summary>«Сохранить» pressed on the card.</summary>
     Private Shared Sub Saving(card As Form)
-        card.BeginInvoke(New MethodInvoker(Sub()
-                                        Try
-                                            DocumentJobs.Handler(card, "btnSave_Click", card, EventArgs.Empty)
-                                        Finally
-                                            If Not card.IsDisposed Then card.Close()
-                                        End Try
-                                    End Sub))
+        OnCard(card, Sub() DocumentJobs.Handler(card, "btnSave_Click", card, EventArgs.Empty))
     End Sub
 
     <Fact>
@@ -56,15 +67,11 @@ Public Class Jobs06_UkEditorsTests
             Dim marked As Object = Nothing
 
             jobs.Driving(Of FrmUK_Credit)(Sub() frm.Edit(),
-                Sub(card) card.BeginInvoke(New MethodInvoker(Sub()
-                                                                 Try
-                                                                     DocumentJobs.Handler(card, "btn4512Rec_Click", card, EventArgs.Empty)
-                                                                     marked = jobs.Rows("UK_SELECT", "@PS_ID", a).Rows(0)("D_REC_SEND_FTS")
-                                                                     DocumentJobs.Handler(card, "btn4512Clear_Click", card, EventArgs.Empty)
-                                                                 Finally
-                                                                     card.Close()
-                                                                 End Try
-                                                             End Sub)))
+                Sub(card) OnCard(card, Sub()
+                                           DocumentJobs.Handler(card, "btn4512Rec_Click", card, EventArgs.Empty)
+                                           marked = jobs.Rows("UK_SELECT", "@PS_ID", a).Rows(0)("D_REC_SEND_FTS")
+                                           DocumentJobs.Handler(card, "btn4512Clear_Click", card, EventArgs.Empty)
+                                       End Sub))
 
             Assert.Equal({"УК успешно рекомендован к передаче в рамках 4512-У.", "Информация о рекомендации к передаче в рамках 4512-У успешно удалена."}, jobs.Messages)
             Assert.Equal(Common.gBaseDate.Date, CDate(marked).Date)
