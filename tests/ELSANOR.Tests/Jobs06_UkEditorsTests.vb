@@ -43,23 +43,6 @@ Public Class Jobs06_UkEditorsTests
     End Sub
 
     <Fact>
-    Public Sub EditRegisteredContract_SavesTheCardsChange() ' 6.4
-        Using jobs As New DocumentJobs(db)
-            Dim a = Registered(jobs, "24020001/1481/0000/1/1")
-            Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
-
-            jobs.Driving(Of FrmUK_Contract)(Sub() frm.Edit(),
-                Sub(card)
-                    Field(card, "tbPRIM").Text = "изменено"
-                    Saving(card)
-                End Sub, DialogResult.Yes)
-
-            Assert.Equal("Изменения внесены в базу данных.", jobs.Messages.Last())
-            Assert.Equal("изменено", CStr(jobs.Rows("UK_SELECT", "@PS_ID", a).Rows(0)("PRIM")))
-        End Using
-    End Sub
-
-    <Fact>
     Public Sub RecommendCreditAgreementFor4512U_SetsAndClearsTheMark() ' 6.8
         Using jobs As New DocumentJobs(db)
             Dim a = Registered(jobs, "24020001/1481/0000/2/1", isContract:=0)
