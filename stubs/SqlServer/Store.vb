@@ -104,8 +104,6 @@ Public Class SqlStore
             If listed IsNot Nothing Then Return listed
             Dim info As ProcInfo = Nothing
             procs.TryGetValue(name, info)
-            If name.EndsWith("_DEF_NUM_F", StringComparison.OrdinalIgnoreCase) AndAlso info IsNot Nothing AndAlso info.Sets.Count > 0 AndAlso
-               info.Sets(0).Contains("NUM_F") Then Return NextFileNumber(name.Substring(0, name.Length - "_DEF_NUM_F".Length), args)
             If name = "VIDOP_UPDATE_PR" Then Return SetOperationCodeFlag(args)
             If name = "SPR_CONFIRM_EXCLUDE_PD_FROM_SPR" Then Return ExcludeFromCertificate(args)
             Dim def = name.IndexOf("_DEF_", StringComparison.Ordinal)
@@ -378,25 +376,6 @@ Public Class SqlStore
         tables(name) = t
         Save()
     End Sub
-
-    ''' <summary>*_DEF_NUM_F: the next free number of the day's files (NUM_F), one above those of the table's rows of that DATE_F.</summary>
-    Private Function NextFileNumber(table As String, args As List(Of SqlArg)) As CallResult
-        Dim day = args.FirstOrDefault(Function(a) a.Name.Equals("DATE_F", StringComparison.OrdinalIgnoreCase))
-        Dim t As Table = Nothing
-        Dim max = 0
-        If tables.TryGetValue(table, t) Then
-            For Each r In t.Rows.Where(Function(x) day Is Nothing OrElse Normal(Cell(x, "DATE_F")) = Normal(day.Value))
-                Dim n As Integer
-                If Integer.TryParse(TdsType.ToText(Cell(r, "NUM_F")), n) Then max = Math.Max(max, n)
-            Next
-        End If
-        Dim res As New CallResult()
-        Dim rs As New ResultSet()
-        rs.Columns.Add("NUM_F")
-        rs.Rows.Add(New Object() {max + 1})
-        res.Sets.Add(rs)
-        Return res
-    End Function
 
     ''' <summary>The distribution of PD over payments, kept as links (table RASPRED: RESIDENT_ID, OPL_ID, PD_ID, SUMK).
     ''' OPLATA_SPR_CONFIRM_RASPRED adds a link, OPLATA_SPR_CONFIRM_CANCEL_RASPRED takes its sum off the links of the
