@@ -100,6 +100,7 @@ Public Class SqlStore
             If name = "DOCUMENTS_CLOSE_OPEN" Then Return CloseOpenDocuments(args)
             If name.EndsWith("_SAVE_VALUE") Then Return SaveValue(name.Substring(0, name.Length - "_SAVE_VALUE".Length), args)
             If name = "PS_SELECT_DOUBLE" Then Return DoubleContracts()
+            If name = "GRAFIC_FILES_LIST_CHANGE_TYPE_SAVE" OrElse name = "GRAFIC_FILES_CHANGE_TYPE_SAVE" Then Return ChangeTypeSave(name, args)
             Dim listed = Raspred(name, args)
             If listed IsNot Nothing Then Return listed
             Dim info As ProcInfo = Nothing
@@ -630,6 +631,42 @@ Public Class SqlStore
         Next
         If rs.Columns.Count = 0 Then rs.Columns.Add("N_PS")
         Dim res As New CallResult()
+        res.Sets.Add(rs)
+        Return res
+    End Function
+
+    ''' <summary>GRAFIC_FILES_LIST_CHANGE_TYPE_SAVE: the e-copies of the passed client (contract, UK) kept as a path or a
+    ''' link (TYPE_SAVE other than 2), unmarked, with their client's name; GRAFIC_FILES_CHANGE_TYPE_SAVE: the copy @FILES_ID
+    ''' is kept in the database from now on, the file's bytes @PIC under its name @NAME_FILE (TYPE_SAVE 2, no path).</summary>
+    Private Function ChangeTypeSave(name As String, args As List(Of SqlArg)) As CallResult
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim t As Table = Nothing
+        If Not tables.TryGetValue("GRAFIC_FILES", t) Then t = New Table()
+        Dim res As New CallResult()
+        Dim rs As New ResultSet()
+        If name = "GRAFIC_FILES_CHANGE_TYPE_SAVE" Then
+            For Each r In t.Rows.Where(Function(x) Normal(Cell(x, "FILES_ID")) = Normal(passed("FILES_ID")))
+                r("TYPE_SAVE") = 2 : r("PATH") = DBNull.Value : r("NAME_FILE") = passed("NAME_FILE") : r("PIC") = passed("PIC")
+            Next
+            For Each c In {"TYPE_SAVE", "PATH", "NAME_FILE", "PIC"}
+                AddColumn(t, c)
+            Next
+            Save()
+            rs.Columns.Add("RC")
+            rs.Rows.Add(New Object() {0})
+            For Each a In args.Where(Function(x) x.IsOutput)
+                res.Outputs(a.Name) = ""
+            Next
+        Else
+            Dim clients As Table = Nothing
+            If Not tables.TryGetValue("RESIDENTS", clients) Then clients = New Table()
+            rs.Columns.AddRange({"RESIDENT_ID", "FILES_ID", "TYPE_SAVE", "MARK", "NAME_DOC", "DOP_INFO", "TYPE_SAVE_INF", "PATH", "NAMER", "PRIM"})
+            For Each r In t.Rows.Where(Function(x) Matches(x, passed, t) AndAlso Normal(Cell(x, "TYPE_SAVE")) <> "2")
+                Dim client = clients.Rows.FirstOrDefault(Function(c) Normal(Cell(c, "RESIDENT_ID")) = Normal(Cell(r, "RESIDENT_ID")))
+                rs.Rows.Add({Cell(r, "RESIDENT_ID"), Cell(r, "FILES_ID"), Cell(r, "TYPE_SAVE"), False, Cell(r, "NAME_DOC"), DBNull.Value, DBNull.Value,
+                             Cell(r, "PATH"), If(client Is Nothing, DBNull.Value, Cell(client, "NAMER")), Cell(r, "PRIM")})
+            Next
+        End If
         res.Sets.Add(rs)
         Return res
     End Function
