@@ -58,4 +58,53 @@ Public Class Jobs16_AcceptUkTests
             IO.Directory.Delete(folder, True)
         End Try
     End Sub
+    ' 16.9 Request of a VBK from the Bank of Russia: the fields filled from the client's VBK XML, with the bank's
+    ' operator, make a request file in the request folder naming the UK, its counterparty and its deregistration.
+    <Fact>
+    Public Sub VbkRequest_FilledFromTheClientsVbkIsWrittenToTheRequestFolder()
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "vbkreq_" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        Dim vbk = IO.Path.Combine(folder, "VBK26020001_2222_0000_1_1.xml")
+        IO.File.WriteAllText(vbk,
+            <TRANSPORT>
+                <THEADER><Pasport>26020001/2222/0000/1/1</Pasport><Date>02/02/2026</Date></THEADER>
+                <TBODY><R1>
+                    <RegNum>1027700000001</RegNum><RegDate>15/05/2010</RegDate><Inn>7701234567/770101001</Inn>
+                    <Table1><Rec><D101>Siemens AG</D101><D102>ГЕРМАНИЯ</D102><D103>276</D103></Rec></Table1>
+                    <Table2><Rec><D104>K-16</D104><D105>20/01/2026</D105><D107>978</D107><D108>1500.50</D108><D109>31/12/2026</D109></Rec></Table2>
+                    <Table3><Rec><D111>2222/0000</D111><D113>01/12/2026</D113><D114>6.1.1</D114></Rec></Table3>
+                    <Razdel8/>
+                </R1></TBODY>
+            </TRANSPORT>.ToString())
+        Dim requests = gPathToVBKRequest
+        Dim main = MainWindow()
+        Try
+            gPathToVBKRequest = folder
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmVBKRequest)(
+                    Sub(f)
+                        Run(f, "FillFieldsFromXml", vbk)
+                        f.cmbFIOUpolnomB.Text = "Иванова А. А."
+                        f.tbTelefon.Text = "495 000-00-00"
+                        f.tbEMail.Text = "vk@bank.example"
+                        Run(f, "btnMakeRequest_Click")
+                    End Sub)
+                Run(main, "mnuAcceptUKRequest_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Данные запроса заполнены."))
+                Assert.Contains(answers.Texts, Function(t) t.Contains("сформирован файл запроса"))
+            End Using
+            Dim request = XDocument.Load(IO.Directory.GetFiles(folder, "UKVBK26020001_2222_0000_1_1_*.xml").Single()).Root
+            Assert.Equal("26020001/2222/0000/1/1", request.Element("Pasport").Value)
+            Assert.Equal("7701234567/770101001", request.Element("Inn0").Value)
+            Assert.Equal("Siemens AG", request.Element("Table1").Element("Rec").Element("Firm_Name").Value)
+            Assert.Equal("K-16", request.Element("Contract_Num").Value)
+            Assert.Equal("2222/0000", request.Element("Regn_Close").Value)
+            Assert.Equal("6.1.1", request.Element("Close_Reason").Value)
+            Assert.Equal("vk@bank.example", request.Element("Email_Oper").Value)
+        Finally
+            CloseMainWindow()
+            gPathToVBKRequest = requests
+            IO.Directory.Delete(folder, True)
+        End Try
+    End Sub
 End Class
