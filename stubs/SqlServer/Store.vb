@@ -100,6 +100,12 @@ Public Class SqlStore
             If name = "DOCUMENTS_CLOSE_OPEN" Then Return CloseOpenDocuments(args)
             If name.EndsWith("_SAVE_VALUE") Then Return SaveValue(name.Substring(0, name.Length - "_SAVE_VALUE".Length), args)
             If name = "PS_SELECT_DOUBLE" Then Return DoubleContracts()
+            ' *_DEF_NUM_ARJ: the next number of an archive among its table's rows of the passed day, as the return value.
+            If name.EndsWith("_DEF_NUM_ARJ") Then
+                res = NextNumber(name.Substring(0, name.Length - "_DEF_NUM_ARJ".Length), "NUM_ARJ", args)
+                res.Status = CInt(res.Sets(0).Rows(0)(0))
+                Return res
+            End If
             If name = "GRAFIC_FILES_LIST_CHANGE_TYPE_SAVE" OrElse name = "GRAFIC_FILES_CHANGE_TYPE_SAVE" Then Return ChangeTypeSave(name, args)
             Dim listed = Raspred(name, args)
             If listed IsNot Nothing Then Return listed

@@ -59,7 +59,8 @@ Public Class Jobs16_AcceptUkTests
         End Try
     End Sub
     ' 16.9 Request of a VBK from the Bank of Russia: the fields filled from the client's VBK XML, with the bank's
-    ' operator, make a request file in the request folder naming the UK, its counterparty and its deregistration.
+    ' operator, make a request file in the request folder naming the UK, its counterparty and its deregistration;
+    ' «Архивные файлы» lists that request for packing, and packing stops at the missing archiver ARJ32.EXE.
     <Fact>
     Public Sub VbkRequest_FilledFromTheClientsVbkIsWrittenToTheRequestFolder()
         Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "vbkreq_" & Guid.NewGuid().ToString("N"))
@@ -76,10 +77,10 @@ Public Class Jobs16_AcceptUkTests
                     <Razdel8/>
                 </R1></TBODY>
             </TRANSPORT>.ToString())
-        Dim requests = gPathToVBKRequest
+        Dim requests = {gPathToVBKRequest, gPathToVBKRequest_KA, gPathToVBKRequest_ARJ}
         Dim main = MainWindow()
         Try
-            gPathToVBKRequest = folder
+            gPathToVBKRequest = folder : gPathToVBKRequest_KA = folder : gPathToVBKRequest_ARJ = folder
             Using answers = New ModalAnswers() With {.Yes = True}
                 answers.Answer(Of FrmVBKRequest)(
                     Sub(f)
@@ -88,11 +89,19 @@ Public Class Jobs16_AcceptUkTests
                         f.tbTelefon.Text = "495 000-00-00"
                         f.tbEMail.Text = "vk@bank.example"
                         Run(f, "btnMakeRequest_Click")
+                        Run(f, "btnMakeArch_Click")
+                    End Sub)
+                answers.Answer(Of FrmVBKRequestArch)(
+                    Sub(a)
+                        Assert.Equal({"26020001/2222/0000/1/1"}, DirectCast(GetType(FrmVBKRequestArch).GetField("DT_Files", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(a), DataTable).Rows.Cast(Of DataRow).Select(Function(r) r("N_PS")).ToArray())
+                        Run(a, "btnArch_Click")
                     End Sub)
                 Run(main, "mnuAcceptUKRequest_Click")
                 Assert.Contains(answers.Texts, Function(t) t.Contains("Данные запроса заполнены."))
                 Assert.Contains(answers.Texts, Function(t) t.Contains("сформирован файл запроса"))
+                Assert.True(answers.Texts.Any(Function(t) t.Contains("не найден файл ARJ32.EXE")), String.Join(" | ", answers.Texts))
             End Using
+            Assert.Equal(2, IO.Directory.GetFiles(folder).Length)
             Dim request = XDocument.Load(IO.Directory.GetFiles(folder, "UKVBK26020001_2222_0000_1_1_*.xml").Single()).Root
             Assert.Equal("26020001/2222/0000/1/1", request.Element("Pasport").Value)
             Assert.Equal("7701234567/770101001", request.Element("Inn0").Value)
@@ -103,7 +112,7 @@ Public Class Jobs16_AcceptUkTests
             Assert.Equal("vk@bank.example", request.Element("Email_Oper").Value)
         Finally
             CloseMainWindow()
-            gPathToVBKRequest = requests
+            gPathToVBKRequest = requests(0) : gPathToVBKRequest_KA = requests(1) : gPathToVBKRequest_ARJ = requests(2)
             IO.Directory.Delete(folder, True)
         End Try
     End Sub
