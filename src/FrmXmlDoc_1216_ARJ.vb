@@ -273,6 +273,7 @@ Public Class FrmXmlDoc_1216_ARJ
             Dim DATE_LASTWRITE As DateTime = Nothing
             Dim IS_CRYPT As System.Windows.Forms.CheckState = CheckState.Indeterminate
             Dim ERROR_XML6 As System.Windows.Forms.CheckState = CheckState.Indeterminate
+            Dim ERROR_XML8 As System.Windows.Forms.CheckState = CheckState.Indeterminate
             Dim datePS As DateTime = Nothing
             Dim REGNB_CLOSE As String = ""
             Dim O_CLOSE As String = ""
@@ -352,7 +353,11 @@ Public Class FrmXmlDoc_1216_ARJ
                     ' Schema violations are reported through the handler one at a time and do not
                     ' throw. Only failures such as loading the schema reach the Catch. The schema
                     ' set is rebuilt for every file.
-                    fileXDoc.Validate(schemas, Sub(sender As Object, e As ValidationEventArgs) pb.AppendLine("Некорректная структура файла: " & e.Message))
+                    ERROR_XML8 = CheckState.Unchecked
+                    fileXDoc.Validate(schemas, Sub(sender As Object, e As ValidationEventArgs)
+                                                   pb.AppendLine("Некорректная структура файла: " & e.Message)
+                                                   ERROR_XML8 = CheckState.Checked
+                                               End Sub)
                 Catch ex As Exception
                     pb.AppendLine("Не удалось проверить XML-файл на соответствие XSD схеме: " & ex.Message)
                 End Try
@@ -381,7 +386,7 @@ Public Class FrmXmlDoc_1216_ARJ
                                  If(DATE_LASTWRITE <> Nothing, DATE_LASTWRITE, DBNull.Value),
                                  IS_CRYPT,
                                  ERROR_XML6,
-                                 "NotXML8",
+                                 ERROR_XML8,
                                  If(datePS <> Nothing, datePS, DBNull.Value),
                                  REGNB_CLOSE,
                                  If(D_CLOSE <> Nothing, D_CLOSE, DBNull.Value),

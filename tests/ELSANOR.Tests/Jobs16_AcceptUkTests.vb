@@ -116,4 +116,46 @@ Public Class Jobs16_AcceptUkTests
             IO.Directory.Delete(folder, True)
         End Try
     End Sub
+    ' 16.10 Archive files of VBK requests (hidden item): the request folder's files are analysed (UK number, the
+    ' deregistration it names, whether it is encrypted and signed); a plain request is refused for the archive and the
+    ' check's protocol names it.
+    <Fact>
+    Public Sub RequestArchives_PlainRequestIsRefusedWithAProtocol()
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "dfmvk_" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        Dim name = "UKVBK26020001_2222_0000_1_1_" & BCCAS.Current.Bank.REGNB.Replace("/", "_") & "_" & Format(Today, "yyMMdd") & ".xml"
+        IO.File.WriteAllText(IO.Path.Combine(folder, name),
+            <Vbk_Request><Pasport>26020001/2222/0000/1/1</Pasport><Date>02/02/2026</Date><Regn_Close>2222/0000</Regn_Close>
+                <Close_Date>01/12/2026</Close_Date><Close_Reason>6.1.1</Close_Reason></Vbk_Request>.ToString(), Text.Encoding.GetEncoding(1251))
+        Dim protocols = gPathProtokol
+        Dim main = MainWindow()
+        Try
+            gPathProtokol = folder
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmXmlDoc_1216_ARJ)(
+                    Sub(f)
+                        f.tbFolderZAPROS.Text = folder
+                        f.tbFolderARJ.Text = folder
+                        Run(f, "FillGrid_ZAPROS", False)
+                        Dim row = f.gridZAPROS.Rows(0)
+                        Assert.Equal(1, f.gridZAPROS.RowCount)
+                        Assert.Equal("26020001/2222/0000/1/1", row.Cells("N_PS").Value)
+                        Assert.Equal("2222/0000", row.Cells("REGNB_CLOSE").Value)
+                        Assert.Equal("6.1.1", row.Cells("O_CLOSE").Value)
+                        f.gridZAPROS.ChooseRow(0, True)
+                        f.cmbFIO.Text = "Иванова А. А." : f.tbDOLGNOST.Text = "Начальник отдела" : f.tbTELEFON.Text = "495 000-00-00"
+                        Run(f, "btnMakeARJ_Click")
+                    End Sub)
+                Run(main, "mnuAcceptUKArch_Click")
+                Assert.True(answers.Texts.Any(Function(t) t.Contains("не зашифрованы")), String.Join(" | ", answers.Texts))
+            End Using
+            Dim protocol = IO.File.ReadAllText(IO.Directory.GetFiles(folder, "Протокол проверки запросов ВБК*.txt").Single())
+            Assert.Contains(name, protocol)
+            Assert.Contains("Всего документов с ошибками : 1", protocol)
+        Finally
+            CloseMainWindow()
+            gPathProtokol = protocols
+            IO.Directory.Delete(folder, True)
+        End Try
+    End Sub
 End Class
