@@ -106,6 +106,7 @@ Public Class SqlStore
                 res.Status = CInt(res.Sets(0).Rows(0)(0))
                 Return res
             End If
+            If name.StartsWith("XML_VBK_LOAD_VBK_") Then Return LoadVbk(name, args)
             If name = "GRAFIC_FILES_LIST_CHANGE_TYPE_SAVE" OrElse name = "GRAFIC_FILES_CHANGE_TYPE_SAVE" Then Return ChangeTypeSave(name, args)
             Dim listed = Raspred(name, args)
             If listed IsNot Nothing Then Return listed
@@ -638,6 +639,49 @@ Public Class SqlStore
         If rs.Columns.Count = 0 Then rs.Columns.Add("N_PS")
         Dim res As New CallResult()
         res.Sets.Add(rs)
+        Return res
+    End Function
+
+    ''' <summary>XML_VBK_LOAD_VBK_CONTRACT_181_..., _CREDIT_..., _138_...: an electronic VBK (@XML_VBK, its file @FILENAME of
+    ''' @FILESIZE) pre-loaded as a row of XML_VBK: its UK, bank, resident and last registration record (closing date and
+    ''' basis), of the act and kind the procedure's name says, loaded now; @XML_VBK_ID is the new row. A text that is no
+    ''' VBK is refused (return 1, the reason in @ERROR_MSG).</summary>
+    Private Function LoadVbk(name As String, args As List(Of SqlArg)) As CallResult
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim res As New CallResult()
+        Dim row As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+        Dim text = Function(e As Xml.Linq.XElement, tag As String) If(e Is Nothing OrElse e.Element(tag) Is Nothing, "", e.Element(tag).Value.Trim())
+        Dim day = Function(v As String) As Object
+                      Dim d As Date
+                      Return If(Date.TryParseExact(v, "dd'/'MM'/'yyyy", CultureInfo.InvariantCulture, DateTimeStyles.None, d), CObj(d), DBNull.Value)
+                  End Function
+        Dim contract = name.Contains("_CONTRACT_")
+        Try
+            Dim root = Xml.Linq.XDocument.Parse(TdsType.ToText(passed("XML_VBK"))).Root
+            Dim header = root.Element("THEADER"), r1 = root.Element("TBODY").Element("R1")
+            Dim last = r1.Element(If(contract, "Table3", "Table4")).Elements("Rec").LastOrDefault()
+            Dim inn = text(r1, "Inn")
+            row("BANK_ID") = passed("BANK_ID") : row("FILE_NAME") = passed("FILENAME") : row("FILE_SIZE") = passed("FILESIZE")
+            row("DATE_LOAD") = Now : row("ACT") = If(name.Contains("_181_"), "181-И", "138-И") : row("IS_CONTRACT") = If(contract, 1, 0)
+            row("DATE_MOVE_TO_BCC") = DBNull.Value
+            row("PASPORT") = text(header, "Pasport") : row("DATE") = day(text(header, "Date")) : row("BANK") = text(header, "Bank")
+            row("RESIDENT") = text(r1, "Resident") : row("REG_NUM") = text(r1, "RegNum")
+            row("INN") = If(inn.Contains("/"), inn.Remove(inn.IndexOf("/"c)), inn) : row("KPP") = If(inn.Contains("/"), inn.Substring(inn.IndexOf("/"c) + 1), "")
+            row("D_CLOSE") = day(text(last, If(contract, "D113", "D121"))) : row("O_CLOSE") = text(last, If(contract, "D114", "D122"))
+        Catch ex As Exception When TypeOf ex Is Xml.XmlException OrElse TypeOf ex Is NullReferenceException
+            res.Status = 1
+            For Each a In args.Where(Function(x) x.IsOutput)
+                res.Outputs(a.Name) = If(IsMessage(a.Name), CObj(ex.Message), DBNull.Value)
+            Next
+            Return res
+        End Try
+        Dim t As Table = Nothing
+        If Not tables.TryGetValue("XML_VBK", t) Then t = New Table()
+        row("XML_VBK_ID") = 1 + t.Rows.Select(Function(r) Cell(r, "XML_VBK_ID")).Where(Function(v) Not TypeOf v Is DBNull).Select(Function(v) CInt(v)).DefaultIfEmpty(0).Max()
+        AddRow("XML_VBK", t, row)
+        For Each a In args.Where(Function(x) x.IsOutput)
+            res.Outputs(a.Name) = If(IsMessage(a.Name), "", row("XML_VBK_ID"))
+        Next
         Return res
     End Function
 

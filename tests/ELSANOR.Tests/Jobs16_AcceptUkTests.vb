@@ -158,4 +158,67 @@ Public Class Jobs16_AcceptUkTests
             IO.Directory.Delete(folder, True)
         End Try
     End Sub
+    ''' <summary>An electronic VBK of a contract (181-И) as the Bank of Russia sends it: the UK, its resident, its
+    ''' counterparty and contract, registered at bank 2222/0000 and deregistered there on 01.12.2026 (6.1.1).</summary>
+    Private Shared Function VbkFile(folder As String, nPS As String) As String
+        Dim file = IO.Path.Combine(folder, "VBK" & nPS.Replace("/", "_") & "_2222_0000.xml")
+        IO.File.WriteAllText(file, "<?xml version=""1.0"" encoding=""windows-1251""?>" & vbCrLf &
+            <TRANSPORT verspo="АСВК">
+                <THEADER date="05/12/2026" time="10:15:00" regn="2222/0000"><RepType>vbk_ei7</RepType><Bank>ПАО «Банк»</Bank>
+                    <Pasport><%= nPS %></Pasport><Date>02/02/2026</Date></THEADER>
+                <TBODY><R1>
+                    <Resident>ООО «Экспорт»</Resident><RegNum>1027700000001</RegNum><RegDate>15/05/2010</RegDate><Inn>7701234567/770101001</Inn>
+                    <Table1><Rec><D101>Siemens AG</D101><D102>ГЕРМАНИЯ</D102><D103>276</D103></Rec></Table1>
+                    <Table2><Rec><D104>K-16</D104><D105>20/01/2026</D105><D106></D106><D107>978</D107><D108>1500.50</D108><D109>31/12/2026</D109></Rec></Table2>
+                    <Table3><Rec><D110>1</D110><D111>2222/0000</D111><D112>02/02/2026</D112><D113>01/12/2026</D113><D114>6.1.1</D114></Rec></Table3>
+                    <Razdel8/></R1><R2/><R3/><R4/><R5/></TBODY>
+            </TRANSPORT>.ToString(), Text.Encoding.GetEncoding(1251))
+        Return file
+    End Function
+
+    ' 16.11 Loading of a VBK received from the Bank of Russia: the file chosen in «Добавить» is read (its UK, resident,
+    ' contract and deregistration shown), pre-loaded and listed among the VBK not yet accepted; «Удалить» removes it.
+    <Fact>
+    Public Sub LoadVbk_ChosenFileIsPreloadedListedAndDeleted()
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "vbkin_" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        Dim nPS = "2602" & New Random().Next(1000, 9999) & "/2222/0000/1/1"
+        ' An earlier VBK pre-loaded the way the loader stores one, so the list does not open the loading dialog itself.
+        Dim earlier = VbkFile(folder, "26020002/2222/0000/1/1")
+        Insert(db.ConnectionString(), "XML_VBK_LOAD_VBK_CONTRACT_181_R4_R3_R2_R1_EI", "@XML_VBK_ID", "@XML_VBK", IO.File.ReadAllText(earlier, Text.Encoding.GetEncoding(1251)),
+               "@FILENAME", IO.Path.GetFileName(earlier), "@FILESIZE", 1)
+        Dim file = VbkFile(folder, nPS)
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmXmlDoc_ListView)(
+                    Sub(f)
+                        Run(f, "bAdd_Click")
+                        Dim listed = f.gridVBK.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("PASPORT").Value) = nPS)
+                        Assert.Equal("181-И", listed.Cells("ACT").Value)
+                        Assert.Equal("6.1.1", listed.Cells("O_CLOSE").Value)
+                        Assert.True(IsDBNull(listed.Cells("DATE_MOVE").Value))
+                        f.gridVBK.SetCurrentRow(listed.Index)
+                        Run(f, "bDelete_Click")
+                        Assert.DoesNotContain(f.gridVBK.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("PASPORT").Value) = nPS)
+                    End Sub)
+                answers.Answer(Of FrmXmlDoc_PsLoad)(
+                    Sub(f)
+                        f.fileDialog.FileName = file
+                        Run(f, "FillVBK")
+                        Assert.True(nPS = f.txtPasport.Text, String.Join(" | ", answers.Texts))
+                        Assert.Equal("Siemens AG", f.txtInPart.Text)
+                        Assert.Equal("01.12.2026", f.txtD_CLOSE.Text)
+                        Run(f, "bLoad_Click")
+                    End Sub)
+                Run(main, "mnuAcceptUKLoad_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Предварительная загрузка ВБК успешно выполнена."))
+                Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("уже предварительно загружен"))
+            End Using
+            Assert.Empty(Rows(db.ConnectionString(), "XML_VBK_SELECT").Rows.Cast(Of DataRow).Where(Function(r) CStr(r("PASPORT")) = nPS))
+        Finally
+            CloseMainWindow()
+            IO.Directory.Delete(folder, True)
+        End Try
+    End Sub
 End Class
