@@ -107,6 +107,7 @@ Public Class SqlStore
                 Return res
             End If
             If name.StartsWith("XML_VBK_LOAD_VBK_") Then Return LoadVbk(name, args)
+            If name = "PS_ALL_PEREOF" Then Return ChangeUk(args)
             If name = "GRAFIC_FILES_LIST_CHANGE_TYPE_SAVE" OrElse name = "GRAFIC_FILES_CHANGE_TYPE_SAVE" Then Return ChangeTypeSave(name, args)
             Dim listed = Raspred(name, args)
             If listed IsNot Nothing Then Return listed
@@ -639,6 +640,38 @@ Public Class SqlStore
         If rs.Columns.Count = 0 Then rs.Columns.Add("N_PS")
         Dim res As New CallResult()
         res.Sets.Add(rs)
+        Return res
+    End Function
+
+    ''' <summary>PS_ALL_PEREOF: a change made to the UK @PS_ID among many (FrmPereofAllPS), kept among the UK's changes
+    ''' (UK_MOD: the next number, its date, basis, document and dates; with a new end date @D_END_NEW the former one as
+    ''' D_END_PREV); the UK takes the new end date, the bank's new name @NAMEB_OFORM and the way and date the documents were
+    ''' presented (@DOC_PRED_CLEAR: none). Returns 10 when there is no such UK.</summary>
+    Private Function ChangeUk(args As List(Of SqlArg)) As CallResult
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim given = Function(k As String) passed.ContainsKey(k) AndAlso Not TypeOf passed(k) Is DBNull
+        Dim res As New CallResult()
+        Dim ps As Table = Nothing, mods As Table = Nothing
+        If Not tables.TryGetValue("PS", ps) Then ps = New Table()
+        If Not tables.TryGetValue("UK_MOD", mods) Then mods = New Table()
+        Dim uk = ps.Rows.FirstOrDefault(Function(r) Normal(Cell(r, "PS_ID")) = Normal(passed("PS_ID")))
+        If uk Is Nothing Then res.Status = 10 : Return res
+        Dim last = Function(column As String, rows As IEnumerable(Of Dictionary(Of String, Object))) rows.Select(Function(r) Cell(r, column)).
+            Where(Function(v) Not TypeOf v Is DBNull).Select(Function(v) CInt(v)).DefaultIfEmpty(0).Max()
+        Dim change As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {
+            {"MOD_ID", last("MOD_ID", mods.Rows) + 1}, {"BANK_ID", passed("BANK_ID")}, {"RESIDENT_ID", passed("RESIDENT_ID")}, {"PS_ID", passed("PS_ID")},
+            {"N_PS_MOD", last("N_PS_MOD", mods.Rows.Where(Function(r) Normal(Cell(r, "PS_ID")) = Normal(passed("PS_ID")))) + 1}}
+        For Each k In {"D_PS_MOD", "N_DOC_PEREOF", "D_SIGN_PEREOF", "D_PRED_PEREOF", "PRIZ_PEREOF", "PRIZ_D_SIGN_EQ_D_BEGIN", "PRIM", "D_MOD_EGRUL"}
+            If passed.ContainsKey(k) Then change(k) = passed(k)
+        Next
+        If given("D_END_NEW") Then change("D_END_PREV") = Cell(uk, "D_END") : uk("D_END") = passed("D_END_NEW")
+        If given("NAMEB_OFORM") Then uk("NAMEB_OFORM") = passed("NAMEB_OFORM")
+        If passed.ContainsKey("TYPE_DOC_PRED") Then uk("TYPE_DOC_PRED") = passed("TYPE_DOC_PRED") : uk("DATE_DOC_PRED") = passed("DATE_DOC_PRED")
+        If given("DOC_PRED_CLEAR") Then uk("TYPE_DOC_PRED") = DBNull.Value : uk("DATE_DOC_PRED") = DBNull.Value
+        For Each c In {"D_END", "NAMEB_OFORM", "TYPE_DOC_PRED", "DATE_DOC_PRED"}
+            AddColumn(ps, c)
+        Next
+        AddRow("UK_MOD", mods, change)
         Return res
     End Function
 

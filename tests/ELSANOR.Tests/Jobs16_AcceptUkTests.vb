@@ -14,6 +14,65 @@ Public Class Jobs16_AcceptUkTests
         Return Tuple.Create(Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@TYPE", "U", "@INN", "7701234567"), name)
     End Function
 
+    ' 16.2 Mass change of UK information, prolongation (7.9): the chosen UK of the client gets the new end date and a
+    ' change record keeping the former one; the other UK is left as it was; the protocol lists the one changed.
+    <Fact>
+    Public Sub MassChange_ProlongsTheChosenUkAndRecordsTheChange()
+        Dim client = NewClient("Пролонгация")
+        Dim uk = Function(n As String) Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", client.Item1, "@NAMER", client.Item2, "@N_PS", n,
+                                              "@D_PS", New Date(2026, 2, 1), "@D_END", New Date(2026, 12, 31), "@PRIZ_138", "2")
+        Dim chosen = uk("26020021/1481/0000/2/1")
+        Dim kept = uk("26020022/1481/0000/2/1")
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "pereof_" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        Dim protocols = gPathProtokol
+        Dim main = MainWindow()
+        Try
+            gPathProtokol = folder
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmPereofAllPS)(
+                    Sub(f)
+                        f.rbPEREOF_OSN_p8_8.Checked = True
+                        f.tbD_PS_MOD.Text = Format(gBaseDate, "dd.MM.yyyy")
+                        f.tbD_END_NEW.Text = "31.12.2027"
+                        f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(client.Item2)
+                        f.gridPS.ChooseRow(f.gridPS.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PS_ID").Value) = chosen).Index, True)
+                        f.rbNotChange.Checked = True
+                        ' «Да» to both questions before the change; «Просмотреть протокол?» comes after the button is
+                        ' turned off, and is answered «Нет».
+                        AddHandler f.btnPereof.EnabledChanged, Sub() answers.Yes = False
+                        Run(f, "btnPereof_Click")
+                    End Sub)
+                Run(main, "mnuMassPereof_Click")
+                Assert.True(answers.Texts.Any(Function(t) t.Contains("Внесены изменения в 1 из 1 УК.")), String.Join(" | ", answers.Texts))
+            End Using
+            Dim info = Function(id As Integer)
+                           Dim sets As New DataSet
+                           Using con As New SqlClient.SqlConnection(db.ConnectionString())
+                               Dim cmd As New SqlClient.SqlCommand("UK_INFO_SELECT_BY_ID", con) With {.CommandType = CommandType.StoredProcedure}
+                               cmd.Parameters.AddWithValue("@BANK_ID", 1) : cmd.Parameters.AddWithValue("@RESIDENT_ID", client.Item1) : cmd.Parameters.AddWithValue("@PS_ID", id)
+                               Call New SqlClient.SqlDataAdapter(cmd).Fill(sets)
+                           End Using
+                           Return sets
+                       End Function
+            Dim changed = info(chosen)
+            Assert.Equal(New Date(2027, 12, 31), CDate(changed.Tables(0).Rows(0)("D_END")))
+            Dim change = changed.Tables(3).Rows.Cast(Of DataRow).Single()
+            Assert.Equal("2", change("PRIZ_PEREOF").ToString())
+            Assert.Equal(gBaseDate.Date, CDate(change("D_PS_MOD")).Date)
+            Assert.Equal(New Date(2026, 12, 31), CDate(change("D_END_PREV")))
+            Assert.Equal(New Date(2026, 12, 31), CDate(info(kept).Tables(0).Rows(0)("D_END")))
+            Assert.Empty(info(kept).Tables(3).Rows)
+            Dim protocol = IO.File.ReadAllText(IO.Directory.GetFiles(folder, "Протокол массового внесения изменений от *.txt").Single(), Text.Encoding.Default)
+            Assert.Contains("26020021/1481/0000/2/1", protocol)
+            Assert.DoesNotContain("26020022/1481/0000/2/1", protocol)
+        Finally
+            CloseMainWindow()
+            gPathProtokol = protocols
+            IO.Directory.Delete(folder, True)
+        End Try
+    End Sub
+
     ' 16.8 Mass change of the e-copy storage method: the chosen copy kept as a path is moved into the database (its
     ' file's bytes under its name), the other stays a path, and the protocol reports the one done.
     <Fact>
