@@ -212,6 +212,12 @@ Public Class SqlStore
                                 For Each kv In passed
                                     If Not IsStatus(kv.Key) AndAlso Not kv.Key.Equals("UID", StringComparison.OrdinalIgnoreCase) Then r(kv.Key) = kv.Value : AddColumn(t, kv.Key)
                                 Next
+                                ' A UK deregistered here ends its last registration record (the VBK's section I, table 3).
+                                Dim transfers As Table = Nothing
+                                If name = "UK_CLOSE" AndAlso passed.ContainsKey("D_CLOSE") AndAlso tables.TryGetValue("PS_PEREVOD", transfers) Then
+                                    Dim last = transfers.Rows.Where(Function(x) Normal(Cell(x, "PS_ID")) = Normal(Cell(r, "PS_ID"))).LastOrDefault()
+                                    If last IsNot Nothing Then last("D_CLOSE") = passed("D_CLOSE") : last("O_CLOSE") = passed("O_CLOSE") : AddColumn(transfers, "D_CLOSE") : AddColumn(transfers, "O_CLOSE")
+                                End If
                             Case "AUTHORISE"
                                 Dim authorised = passed.ContainsKey("AUTHORISE") AndAlso Not TypeOf passed("AUTHORISE") Is DBNull AndAlso TdsType.ToBool(passed("AUTHORISE"))
                                 r("D_AUTHORISE") = If(authorised, CObj(Now), DBNull.Value) : AddColumn(t, "D_AUTHORISE")
@@ -334,6 +340,8 @@ Public Class SqlStore
             ' The net number 000 is the operator who sees every client's records.
             If kv.Key.Equals("NSET", StringComparison.OrdinalIgnoreCase) AndAlso TdsType.ToText(kv.Value).Trim() = "000" Then Continue For
             If Not t.Columns.Contains(kv.Key, StringComparer.OrdinalIgnoreCase) Then Continue For
+            ' @D_END passed with @D_BEG ends the period asked for (U4512_LIST_ESVT), not a UK's end date D_END.
+            If kv.Key.Equals("D_END", StringComparison.OrdinalIgnoreCase) AndAlso passed.ContainsKey("D_BEG") Then Continue For
             ' An id of 0 is the report filters' «все» (keys start at 1): it matches all.
             If kv.Key.EndsWith("_ID", StringComparison.OrdinalIgnoreCase) AndAlso Normal(kv.Value) = "0" Then Continue For
             ' A list of codes as the selection forms pass it, "*A*# *B*": the row's value is one of them.
@@ -664,13 +672,13 @@ Public Class SqlStore
         For Each k In {"D_PS_MOD", "N_DOC_PEREOF", "D_SIGN_PEREOF", "D_PRED_PEREOF", "PRIZ_PEREOF", "PRIZ_D_SIGN_EQ_D_BEGIN", "PRIM", "D_MOD_EGRUL"}
             If passed.ContainsKey(k) Then change(k) = passed(k)
         Next
-        If given("D_END_NEW") Then change("D_END_PREV") = Cell(uk, "D_END") : uk("D_END") = passed("D_END_NEW")
-        If given("NAMEB_OFORM") Then uk("NAMEB_OFORM") = passed("NAMEB_OFORM")
-        If passed.ContainsKey("TYPE_DOC_PRED") Then uk("TYPE_DOC_PRED") = passed("TYPE_DOC_PRED") : uk("DATE_DOC_PRED") = passed("DATE_DOC_PRED")
-        If given("DOC_PRED_CLEAR") Then uk("TYPE_DOC_PRED") = DBNull.Value : uk("DATE_DOC_PRED") = DBNull.Value
-        For Each c In {"D_END", "NAMEB_OFORM", "TYPE_DOC_PRED", "DATE_DOC_PRED"}
-            AddColumn(ps, c)
-        Next
+        Dim put = Sub(column As String, v As Object)
+                      uk(column) = v : AddColumn(ps, column)
+                  End Sub
+        If given("D_END_NEW") Then change("D_END_PREV") = Cell(uk, "D_END") : put("D_END", passed("D_END_NEW"))
+        If given("NAMEB_OFORM") Then put("NAMEB_OFORM", passed("NAMEB_OFORM"))
+        If passed.ContainsKey("TYPE_DOC_PRED") Then put("TYPE_DOC_PRED", passed("TYPE_DOC_PRED")) : put("DATE_DOC_PRED", passed("DATE_DOC_PRED"))
+        If given("DOC_PRED_CLEAR") Then put("TYPE_DOC_PRED", DBNull.Value) : put("DATE_DOC_PRED", DBNull.Value)
         AddRow("UK_MOD", mods, change)
         Return res
     End Function

@@ -73,6 +73,53 @@ Public Class Jobs16_AcceptUkTests
         End Try
     End Sub
 
+    ' 16.3 Mass deregistration with «XML-файлы ВБК»: the final VBK of the UK closed (its counterparty and registration
+    ' record as the UK's editors keep them) is written to the XML folder, its registration record ended on the given
+    ' date and basis. (Without a counterparty the program's builder refuses the VBK: «Ошибка при формировании
+    ' электронного сообщения».)
+    <Fact>
+    Public Sub MassDeregistration_WritesTheFinalVbkXml()
+        Dim client = NewClient("ВБК")
+        Dim chosen = Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", client.Item1, "@NAMER", client.Item2, "@N_PS", "16030003/1481/0000/2/1",
+                            "@D_PS", New Date(2026, 2, 1), "@PRIZ_138", "2")
+        Insert(db.ConnectionString(), "IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", client.Item1, "@NAMEP", "Siemens AG", "@KODS", "276")
+        Insert(db.ConnectionString(), "PS_PEREVOD_INSERT", "@PEREVOD_ID", "@RESIDENT_ID", client.Item1, "@PS_ID", chosen, "@NPP", 1, "@REGNB", "1481/0000",
+               "@D_OFORM_PEREVOD", New Date(2026, 2, 1))
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "closexml_" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        Dim protocols = gPathProtokol
+        Dim main = MainWindow()
+        Try
+            gPathProtokol = folder
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmCloseAllPS)(
+                    Sub(f)
+                        f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(client.Item2)
+                        Run(f, "btnSelect_Click")
+                        f.gridPS.ChooseRow(f.gridPS.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PS_ID").Value) = chosen).Index, True)
+                        f.cmbO_CLOSE.Text = "6.1.1"
+                        f.tbD_CLOSE.Text = Format(gBaseDate, "dd.MM.yyyy")
+                        f.chkXML_VBK.Checked = True
+                        f.tbPathToXML.Text = folder
+                        AddHandler f.btnPrint.EnabledChanged, Sub() answers.Yes = False
+                        Run(f, "btnPrint_Click")
+                    End Sub)
+                Run(main, "mnuMassClose_Click")
+                Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("Ошибка при формировании электронного сообщения."))
+            End Using
+            Dim vbk = IO.File.ReadAllText(IO.Directory.GetFiles(folder, "VBK16030003_1481_0000_2_1_*.xml").Single())
+            Assert.Contains("<Pasport>16030003/1481/0000/2/1</Pasport>", vbk)
+            Assert.Contains("<D101>Siemens AG</D101>", vbk)
+            Assert.Contains("<D111>1481/0000</D111>", vbk)
+            Assert.Contains("<D113>" & Format(gBaseDate, "dd/MM/yyyy").Replace(".", "/") & "</D113>", vbk)
+            Assert.Contains("<D114>6.1.1</D114>", vbk)
+        Finally
+            CloseMainWindow()
+            gPathProtokol = protocols
+            IO.Directory.Delete(folder, True)
+        End Try
+    End Sub
+
     ' 16.8 Mass change of the e-copy storage method: the chosen copy kept as a path is moved into the database (its
     ' file's bytes under its name), the other stays a path, and the protocol reports the one done.
     <Fact>
