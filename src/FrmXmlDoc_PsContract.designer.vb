@@ -528,7 +528,6 @@ Partial Class FrmXmlDoc_PsContract
         Me.tabResident.Controls.Add(Me.txtSubject)
         Me.tabResident.Controls.Add(Me.tbResident)
         Me.tabResident.Controls.Add(Me.txtResident)
-        Me.tabResident.ImageKey = "(отсутствует)"
         Me.tabResident.Location = New System.Drawing.Point(4, 94)
         Me.tabResident.Name = "tabResident"
         Me.tabResident.Padding = New System.Windows.Forms.Padding(3)

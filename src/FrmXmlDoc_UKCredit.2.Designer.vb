@@ -46,7 +46,6 @@ Partial Class FrmXmlDoc_UKCredit
 
         Me.tabResident.Controls.Add(Me.tbResident)
         Me.tabResident.Controls.Add(Me.txtResident)
-        Me.tabResident.ImageKey = "(отсутствует)"
         Me.tabResident.Location = New System.Drawing.Point(4, 130)
         Me.tabResident.Name = "tabResident"
         Me.tabResident.Padding = New System.Windows.Forms.Padding(3)

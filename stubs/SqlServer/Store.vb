@@ -108,6 +108,8 @@ Public Class SqlStore
             End If
             If name.StartsWith("XML_VBK_LOAD_VBK_") Then Return LoadVbk(name, args)
             If name = "PS_ALL_PEREOF" Then Return ChangeUk(args)
+            If name = "XML_VBK_MOVE_SELECT" Then Return VbkToMove(args)
+            If name = "XML_VBK_CONTRACT_IMPORT" OrElse name = "XML_VBK_CREDIT_IMPORT" Then Return ImportVbk(args)
             If name = "GRAFIC_FILES_LIST_CHANGE_TYPE_SAVE" OrElse name = "GRAFIC_FILES_CHANGE_TYPE_SAVE" Then Return ChangeTypeSave(name, args)
             Dim listed = Raspred(name, args)
             If listed IsNot Nothing Then Return listed
@@ -697,6 +699,7 @@ Public Class SqlStore
                       Return If(Date.TryParseExact(v, "dd'/'MM'/'yyyy", CultureInfo.InvariantCulture, DateTimeStyles.None, d), CObj(d), DBNull.Value)
                   End Function
         Dim contract = name.Contains("_CONTRACT_")
+        Dim details As New List(Of Tuple(Of String, Dictionary(Of String, Object)))
         Try
             Dim root = Xml.Linq.XDocument.Parse(TdsType.ToText(passed("XML_VBK"))).Root
             Dim header = root.Element("THEADER"), r1 = root.Element("TBODY").Element("R1")
@@ -709,6 +712,25 @@ Public Class SqlStore
             row("RESIDENT") = text(r1, "Resident") : row("REG_NUM") = text(r1, "RegNum")
             row("INN") = If(inn.Contains("/"), inn.Remove(inn.IndexOf("/"c)), inn) : row("KPP") = If(inn.Contains("/"), inn.Substring(inn.IndexOf("/"c) + 1), "")
             row("D_CLOSE") = day(text(last, If(contract, "D113", "D121"))) : row("O_CLOSE") = text(last, If(contract, "D114", "D122"))
+            ' The staging row keeps the VBK's values as written (dates dd/mm/yyyy), as the review forms read them.
+            row("DATE") = text(header, "Date") : row("INN_INN") = row("INN") : row("INN_KPP") = row("KPP") : row("REG_DATE") = text(r1, "RegDate")
+            For Each tag In {"Subject", "Rajon", "Gorod", "NPunkt", "Ulica", "Dom", "Korpus", "Ofis", "Pasport0"}
+                row(tag.ToUpperInvariant()) = text(r1, tag)
+            Next
+            For Each tag In {"D104", "D105", "D106", "D107", "D108", "D109"}
+                row(tag) = text(r1.Element("Table2").Element("Rec"), tag)
+            Next
+            For Each list In {Tuple.Create("Table1", "XML_VBK_IN_PART", {"D101", "D102", "D103"}), Tuple.Create("Table3", "XML_VBK_PS_PEREVOD", {"D111", "D112", "D113", "D114"}),
+                              Tuple.Create("Table4", "XML_VBK_PS_MOD", {"D115", "D116", "D117", "D118"})}
+                If Not contract OrElse r1.Element(list.Item1) Is Nothing Then Continue For
+                For Each rec In r1.Element(list.Item1).Elements("Rec")
+                    Dim item As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+                    For Each tag In list.Item3
+                        item(tag) = text(rec, tag)
+                    Next
+                    details.Add(Tuple.Create(list.Item2, item))
+                Next
+            Next
         Catch ex As Exception When TypeOf ex Is Xml.XmlException OrElse TypeOf ex Is NullReferenceException
             res.Status = 1
             For Each a In args.Where(Function(x) x.IsOutput)
@@ -720,10 +742,120 @@ Public Class SqlStore
         If Not tables.TryGetValue("XML_VBK", t) Then t = New Table()
         row("XML_VBK_ID") = 1 + t.Rows.Select(Function(r) Cell(r, "XML_VBK_ID")).Where(Function(v) Not TypeOf v Is DBNull).Select(Function(v) CInt(v)).DefaultIfEmpty(0).Max()
         AddRow("XML_VBK", t, row)
+        ' The lists of a VBK deleted before under the same number go with it.
+        For Each listName In {"XML_VBK_IN_PART", "XML_VBK_PS_PEREVOD", "XML_VBK_PS_MOD"}
+            Dim old As Table = Nothing
+            If tables.TryGetValue(listName, old) Then old.Rows.RemoveAll(Function(r) Normal(Cell(r, "XML_VBK_ID")) = Normal(row("XML_VBK_ID")))
+        Next
+        For Each d In details
+            Dim lt As Table = Nothing
+            If Not tables.TryGetValue(d.Item1, lt) Then lt = New Table()
+            d.Item2(d.Item1 & "_ID") = 1 + lt.Rows.Select(Function(r) Cell(r, d.Item1 & "_ID")).Where(Function(v) Not TypeOf v Is DBNull).Select(Function(v) CInt(v)).DefaultIfEmpty(0).Max()
+            d.Item2("XML_VBK_ID") = row("XML_VBK_ID")
+            AddRow(d.Item1, lt, d.Item2)
+        Next
         For Each a In args.Where(Function(x) x.IsOutput)
             res.Outputs(a.Name) = If(IsMessage(a.Name), "", row("XML_VBK_ID"))
         Next
         Return res
+    End Function
+
+    ''' <summary>XML_VBK_MOVE_SELECT: the pre-loaded VBK @XML_VBK_ID as the acceptance form reads it: its UK and its resident,
+    ''' the last registration record (deregistration date and basis, the date it was taken), the kind of resident from
+    ''' the UK's number.</summary>
+    Private Function VbkToMove(args As List(Of SqlArg)) As CallResult
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim res As New CallResult()
+        Dim rs As New ResultSet()
+        rs.Columns.AddRange({"IS_CONTRACT", "H_D_PS", "H_N_PS", "PS_O_CLOSE", "PS_D_CLOSE", "H_D_MOVE", "H_USER_ID", "PS_D_OFORM_PEREVOD", "DATE", "PASPORT", "P_TYPE",
+                             "RESIDENT", "INN", "KPP", "REG_NUM", "P_RESIDENT", "P_INN", "P_KPP", "P_REG_NUM"})
+        Dim t As Table = Nothing, transfers As Table = Nothing
+        tables.TryGetValue("XML_VBK", t)
+        tables.TryGetValue("XML_VBK_PS_PEREVOD", transfers)
+        Dim vbk = If(t Is Nothing, Nothing, t.Rows.FirstOrDefault(Function(r) Normal(Cell(r, "XML_VBK_ID")) = Normal(passed("XML_VBK_ID"))))
+        If vbk IsNot Nothing Then
+            Dim last = If(transfers Is Nothing, Nothing, transfers.Rows.LastOrDefault(Function(r) Normal(Cell(r, "XML_VBK_ID")) = Normal(Cell(vbk, "XML_VBK_ID"))))
+            Dim lastCell = Function(c As String) If(last Is Nothing, DBNull.Value, Cell(last, c))
+            Dim nPS = TdsType.ToText(Cell(vbk, "PASPORT"))
+            rs.Rows.Add({Cell(vbk, "IS_CONTRACT"), DBNull.Value, DBNull.Value, lastCell("D114"), XmlDay(lastCell("D113")), DBNull.Value, DBNull.Value, XmlDay(lastCell("D112")),
+                         XmlDay(Cell(vbk, "DATE")), nPS, If(nPS.Length > 21, CObj(CInt(nPS.Substring(21, 1))), DBNull.Value),
+                         Cell(vbk, "RESIDENT"), Cell(vbk, "INN"), Cell(vbk, "KPP"), Cell(vbk, "REG_NUM"), DBNull.Value, DBNull.Value, DBNull.Value, DBNull.Value})
+        End If
+        res.Sets.Add(rs)
+        Return res
+    End Function
+
+    ''' <summary>A date as the VBK writes it (dd/mm/yyyy); NULL when it is none.</summary>
+    Private Shared Function XmlDay(v As Object) As Object
+        Dim d As Date
+        Return If(Date.TryParseExact(TdsType.ToText(v), "dd'/'MM'/'yyyy", CultureInfo.InvariantCulture, DateTimeStyles.None, d), CObj(d), DBNull.Value)
+    End Function
+
+    ''' <summary>XML_VBK_CONTRACT_IMPORT, XML_VBK_CREDIT_IMPORT: the pre-loaded VBK @XML_VBK_ID accepted for servicing: a UK of
+    ''' the client @RESIDENT_ID (else a new client made of the VBK's resident) under the VBK's number (or the new @N_PS of
+    ''' @D_PS), with its contract, counterparties and registration records, and the record of this bank from
+    ''' @D_OFORM_PEREVOD; the VBK is marked moved. Returns 1 when there is no such VBK.</summary>
+    Private Function ImportVbk(args As List(Of SqlArg)) As CallResult
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim given = Function(k As String) passed.ContainsKey(k) AndAlso Not TypeOf passed(k) Is DBNull
+        Dim res As New CallResult()
+        Dim table = Function(n As String)
+                        Dim x As Table = Nothing
+                        If Not tables.TryGetValue(n, x) Then x = New Table()
+                        Return x
+                    End Function
+        Dim nextId = Function(x As Table, column As String) 1 + x.Rows.Select(Function(r) Cell(r, column)).Where(Function(v) Not TypeOf v Is DBNull).Select(Function(v) CInt(v)).DefaultIfEmpty(0).Max()
+        Dim vbk = table("XML_VBK").Rows.FirstOrDefault(Function(r) Normal(Cell(r, "XML_VBK_ID")) = Normal(passed("XML_VBK_ID")))
+        For Each a In args.Where(Function(x) x.IsOutput)
+            res.Outputs(a.Name) = If(a.Name = "ERROR_MSG", CObj(""), If(a.Name = "WARNING_SALDO" OrElse a.Name = "WARNING_ZADOL", CObj(False), CObj(0)))
+        Next
+        If vbk Is Nothing Then res.Status = 1 : Return res
+        Dim clients = table("RESIDENTS"), ps = table("PS")
+        Dim client As Object = If(given("RESIDENT_ID"), passed("RESIDENT_ID"), Nothing)
+        If client Is Nothing Then
+            client = nextId(clients, "RESIDENT_ID")
+            AddRow("RESIDENTS", clients, New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {
+                {"RESIDENT_ID", client}, {"BANK_ID", passed("BANK_ID")}, {"TYPE", "U"}, {"NAMER", Cell(vbk, "RESIDENT")}, {"NAMER_FOR_LIST", Cell(vbk, "RESIDENT")},
+                {"INN", Cell(vbk, "INN")}, {"KPP", Cell(vbk, "KPP")}, {"OGRN", Cell(vbk, "REG_NUM")}})
+        End If
+        Dim sum As Decimal
+        Dim uk As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {
+            {"PS_ID", nextId(ps, "PS_ID")}, {"BANK_ID", passed("BANK_ID")}, {"RESIDENT_ID", client}, {"PRIZ_138", "2"},
+            {"N_PS", If(given("N_PS"), passed("N_PS"), Cell(vbk, "PASPORT"))}, {"D_PS", If(given("D_PS"), passed("D_PS"), XmlDay(Cell(vbk, "DATE")))},
+            {"N_KONTR", Cell(vbk, "D104")}, {"D_KONTR", XmlDay(Cell(vbk, "D105"))}, {"KVALK", Cell(vbk, "D107")}, {"D_END", XmlDay(Cell(vbk, "D109"))},
+            {"SUMK", If(Decimal.TryParse(TdsType.ToText(Cell(vbk, "D108")), NumberStyles.Float, CultureInfo.InvariantCulture, sum), CObj(sum), DBNull.Value)}}
+        For Each k In {"TYPE_DOC_PRED", "DATE_DOC_PRED"}
+            If given(k) Then uk(k) = passed(k)
+        Next
+        AddRow("PS", ps, uk)
+        Dim partners = table("IN_PART")
+        For Each p In table("XML_VBK_IN_PART").Rows.Where(Function(r) Normal(Cell(r, "XML_VBK_ID")) = Normal(Cell(vbk, "XML_VBK_ID"))).ToList()
+            AddRow("IN_PART", partners, New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {
+                {"PARTNER_ID", nextId(partners, "PARTNER_ID")}, {"BANK_ID", passed("BANK_ID")}, {"RESIDENT_ID", client},
+                {"NAMEP", Cell(p, "D101")}, {"NAMES", Cell(p, "D102")}, {"KODS", Cell(p, "D103")}})
+        Next
+        Dim transfers = table("PS_PEREVOD")
+        Dim records = table("XML_VBK_PS_PEREVOD").Rows.Where(Function(r) Normal(Cell(r, "XML_VBK_ID")) = Normal(Cell(vbk, "XML_VBK_ID"))).
+            Select(Function(r) New Object() {Cell(r, "D111"), XmlDay(Cell(r, "D112")), XmlDay(Cell(r, "D113")), Cell(r, "D114")}).ToList()
+        records.Add(New Object() {BankRegNumber(passed("BANK_ID")), If(given("D_OFORM_PEREVOD"), passed("D_OFORM_PEREVOD"), DBNull.Value), DBNull.Value, DBNull.Value})
+        For i = 0 To records.Count - 1
+            AddRow("PS_PEREVOD", transfers, New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {
+                {"PEREVOD_ID", nextId(transfers, "PEREVOD_ID")}, {"BANK_ID", passed("BANK_ID")}, {"RESIDENT_ID", client}, {"PS_ID", uk("PS_ID")},
+                {"NPP", i + 1}, {"REGNB", records(i)(0)}, {"D_OFORM_PEREVOD", records(i)(1)}, {"D_CLOSE", records(i)(2)}, {"O_CLOSE", records(i)(3)}})
+        Next
+        vbk("DATE_MOVE_TO_BCC") = Now
+        Save()
+        res.Outputs("RESIDENT_ID_NEW") = client
+        res.Outputs("PS_ID_NEW") = uk("PS_ID")
+        Return res
+    End Function
+
+    ''' <summary>The registration number (REGNB) of the bank @BANK_ID.</summary>
+    Private Function BankRegNumber(bank As Object) As Object
+        Dim banks As Table = Nothing
+        If Not tables.TryGetValue("BANKS", banks) Then Return DBNull.Value
+        Dim b = banks.Rows.FirstOrDefault(Function(r) Normal(Cell(r, "BANK_ID")) = Normal(bank))
+        Return If(b Is Nothing, DBNull.Value, Cell(b, "REGNB"))
     End Function
 
     ''' <summary>GRAFIC_FILES_LIST_CHANGE_TYPE_SAVE: the e-copies of the passed client (contract, UK) kept as a path or a

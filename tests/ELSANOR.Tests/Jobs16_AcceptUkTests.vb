@@ -266,17 +266,17 @@ Public Class Jobs16_AcceptUkTests
     End Sub
     ''' <summary>An electronic VBK of a contract (181-И) as the Bank of Russia sends it: the UK, its resident, its
     ''' counterparty and contract, registered at bank 2222/0000 and deregistered there on 01.12.2026 (6.1.1).</summary>
-    Private Shared Function VbkFile(folder As String, nPS As String) As String
+    Private Shared Function VbkFile(folder As String, nPS As String, Optional resident As String = "ООО «Экспорт»") As String
         Dim file = IO.Path.Combine(folder, "VBK" & nPS.Replace("/", "_") & "_2222_0000.xml")
         IO.File.WriteAllText(file, "<?xml version=""1.0"" encoding=""windows-1251""?>" & vbCrLf &
             <TRANSPORT verspo="АСВК">
                 <THEADER date="05/12/2026" time="10:15:00" regn="2222/0000"><RepType>vbk_ei7</RepType><Bank>ПАО «Банк»</Bank>
                     <Pasport><%= nPS %></Pasport><Date>02/02/2026</Date></THEADER>
                 <TBODY><R1>
-                    <Resident>ООО «Экспорт»</Resident><RegNum>1027700000001</RegNum><RegDate>15/05/2010</RegDate><Inn>7701234567/770101001</Inn>
+                    <Resident><%= resident %></Resident><RegNum>1027700000001</RegNum><RegDate>15/05/2010</RegDate><Inn>7701234567/770101001</Inn>
                     <Table1><Rec><D101>Siemens AG</D101><D102>ГЕРМАНИЯ</D102><D103>276</D103></Rec></Table1>
                     <Table2><Rec><D104>K-16</D104><D105>20/01/2026</D105><D106></D106><D107>978</D107><D108>1500.50</D108><D109>31/12/2026</D109></Rec></Table2>
-                    <Table3><Rec><D110>1</D110><D111>2222/0000</D111><D112>02/02/2026</D112><D113>01/12/2026</D113><D114>6.1.1</D114></Rec></Table3>
+                    <Table3><Rec><D110>1</D110><D111>2222/0000</D111><D112></D112><D113>01/12/2026</D113><D114>6.1.1</D114></Rec></Table3>
                     <Razdel8/></R1><R2/><R3/><R4/><R5/></TBODY>
             </TRANSPORT>.ToString(), Text.Encoding.GetEncoding(1251))
         Return file
@@ -322,6 +322,58 @@ Public Class Jobs16_AcceptUkTests
                 Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("уже предварительно загружен"))
             End Using
             Assert.Empty(Rows(db.ConnectionString(), "XML_VBK_SELECT").Rows.Cast(Of DataRow).Where(Function(r) CStr(r("PASPORT")) = nPS))
+        Finally
+            CloseMainWindow()
+            IO.Directory.Delete(folder, True)
+        End Try
+    End Sub
+    ' 16.12 Review of a pre-loaded VBK and acceptance for servicing: «Просмотр ВБК и принятие» opens the VBK, checks it
+    ' and goes on to the acceptance, where the bank's client with the resident's name is matched; «Принять» makes the
+    ' contract a UK of that client under the VBK's number, with this bank's registration record, and the VBK is
+    ' marked accepted.
+    <Fact>
+    Public Sub AcceptVbk_MakesTheContractAUkOfTheMatchedClient()
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "vbkacc_" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        Dim client = NewClient("Экспорт")
+        Dim nPS = "2602" & New Random().Next(1000, 9999) & "/2222/0000/1/1"
+        Dim file = VbkFile(folder, nPS, client.Item2)
+        Dim vbk = Insert(db.ConnectionString(), "XML_VBK_LOAD_VBK_CONTRACT_181_R4_R3_R2_R1_EI", "@XML_VBK_ID", "@XML_VBK", IO.File.ReadAllText(file, Text.Encoding.GetEncoding(1251)),
+                         "@FILENAME", IO.Path.GetFileName(file), "@FILESIZE", New IO.FileInfo(file).Length)
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmXmlDoc_ListView)(
+                    Sub(f)
+                        f.gridVBK.SetCurrentRow(f.gridVBK.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("XML_VBK_ID").Value) = vbk).Index)
+                        Run(f, "bAccept_Click")
+                        Assert.False(IsDBNull(f.gridVBK.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("XML_VBK_ID").Value) = vbk).Cells("DATE_MOVE").Value), String.Join(" | ", answers.Texts))
+                    End Sub)
+                ' The review form starts the acceptance itself; the acceptance form, shown over it, is driven on the turn
+                ' of whichever of the two comes first. (Under Mono the acceptance form hidden on success ends its dialog
+                ' only when closed.)
+                Dim accepted = False
+                Dim accept = Sub()
+                                 If accepted Then Return
+                                 accepted = True
+                                 Dim m = Application.OpenForms.OfType(Of FrmXmlDoc_Move)().Single()
+                                 Assert.Equal(nPS, m.txtPasport.Text)
+                                 Assert.True(m.rb12_6.Checked)
+                                 Run(m, "bLoad_Click")
+                                 If Not m.Visible Then m.Close()
+                             End Sub
+                answers.Answer(Of FrmXmlDoc_UKContract)(Sub(f) accept())
+                answers.Answer(Of FrmXmlDoc_Move)(Sub(m) accept())
+                Run(main, "mnuAcceptUKLoad_Click")
+                Assert.True(answers.Texts.Any(Function(t) t.Contains("Контракт успешно принят на обслуживание.")), String.Join(" | ", answers.Texts))
+            End Using
+            Dim uk = Rows(db.ConnectionString(), "UK_SELECT", "@RESIDENT_ID", client.Item1).Rows.Cast(Of DataRow).Single()
+            Assert.Equal(nPS, uk("N_PS"))
+            Assert.Equal(New Date(2026, 12, 31), CDate(uk("D_END")))
+            Assert.Equal(CInt(uk("PS_ID")), MDI.CurrentID.PS_ID)
+            Dim records = Rows(db.ConnectionString(), "PS_PEREVOD_SELECT", "@RESIDENT_ID", client.Item1, "@PS_ID", uk("PS_ID")).Rows.Cast(Of DataRow).ToList()
+            Assert.Equal({"2222/0000", BCCAS.Current.Bank.REGNB}, records.Select(Function(r) CStr(r("REGNB"))).ToArray())
+            Assert.Equal("6.1.1", records(0)("O_CLOSE"))
         Finally
             CloseMainWindow()
             IO.Directory.Delete(folder, True)
