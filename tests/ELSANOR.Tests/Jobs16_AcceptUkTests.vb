@@ -11,7 +11,7 @@ Public Class Jobs16_AcceptUkTests
 
     Private Function NewClient(prefix As String) As Tuple(Of Integer, String)
         Dim name = "ООО «" & prefix & " " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
-        Return Tuple.Create(Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@TYPE", "U", "@INN", "7701234567"), name)
+        Return Tuple.Create(Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@TYPE", "U"), name)
     End Function
 
     ' 16.2 Mass change of UK information, prolongation (7.9): the chosen UK of the client gets the new end date and a
@@ -164,6 +164,7 @@ Public Class Jobs16_AcceptUkTests
             IO.Directory.Delete(folder, True)
         End Try
     End Sub
+
     ' 16.9 Request of a VBK from the Bank of Russia: the fields filled from the client's VBK XML, with the bank's
     ' operator, make a request file in the request folder naming the UK, its counterparty and its deregistration;
     ' «Архивные файлы» lists that request for packing, and packing stops at the missing archiver ARJ32.EXE.
@@ -222,6 +223,7 @@ Public Class Jobs16_AcceptUkTests
             IO.Directory.Delete(folder, True)
         End Try
     End Sub
+
     ' 16.10 Archive files of VBK requests (hidden item): the request folder's files are analysed (UK number, the
     ' deregistration it names, whether it is encrypted and signed); a plain request is refused for the archive and the
     ' check's protocol names it.
@@ -264,6 +266,7 @@ Public Class Jobs16_AcceptUkTests
             IO.Directory.Delete(folder, True)
         End Try
     End Sub
+
     ''' <summary>An electronic VBK of a contract (181-И) as the Bank of Russia sends it: the UK, its resident, its
     ''' counterparty and contract, registered at bank 2222/0000 and deregistered there on 01.12.2026 (6.1.1).</summary>
     Private Shared Function VbkFile(folder As String, nPS As String, Optional resident As String = "ООО «Экспорт»") As String
@@ -327,6 +330,7 @@ Public Class Jobs16_AcceptUkTests
             IO.Directory.Delete(folder, True)
         End Try
     End Sub
+
     ' 16.12 Review of a pre-loaded VBK and acceptance for servicing: «Просмотр ВБК и принятие» opens the VBK, checks it
     ' and goes on to the acceptance, where the bank's client with the resident's name is matched; «Принять» makes the
     ' contract a UK of that client under the VBK's number, with this bank's registration record, and the VBK is
