@@ -129,6 +129,8 @@ Public Class SqlStore
             For Each a In args
                 If Not a.Name.StartsWith("#") Then passed(a.Name) = a.Value
             Next
+            ' The kinds of contracts are read by type (VK.Vid_KontrRead): 0 all, 1 contracts, 2 credit agreements.
+            If name = "VID_KONTR_SELECT" AndAlso passed.ContainsKey("TYPE") AndAlso Normal(passed("TYPE")) = "0" Then passed.Remove("TYPE")
             Dim key As String = Nothing
             If tableName <> "" Then keys.TryGetValue(tableName, key)
             ' A change whose line names its own key (a receipt finds its archive by file name) looks the row up by it.
