@@ -168,9 +168,11 @@ Partial Public Class FrmUK_Credit
         cmbP_PRIZ_CREDITOR.SelectedIndex = If(Not IsDBNull(row.Item("P_PRIZ_CREDITOR")), CInt(row.Item("P_PRIZ_CREDITOR") + 1), 0)
 
         ' The match is on the first column of each bound row. When no row matches, FirstOrDefault
-        ' gives Nothing and no item is selected.
-        cmbP_KODS.SelectedItem = cmbP_KODS.Items.Cast(Of System.Data.DataRowView)().FirstOrDefault(Function(m) m(0) = CDec(row.Item("P_KODS")))
-        cmbP_KODS_Name.SelectedItem = cmbP_KODS_Name.Items.Cast(Of System.Data.DataRowView)().FirstOrDefault(Function(m) m(0) = CDec(row.Item("P_KODS")))
+        ' gives Nothing and no item is selected. A card saved without the country (tab 9 left empty) selects none.
+        If row.Item("P_KODS").ToString.Length > 0 Then
+            cmbP_KODS.SelectedItem = cmbP_KODS.Items.Cast(Of System.Data.DataRowView)().FirstOrDefault(Function(m) m(0) = CDec(row.Item("P_KODS")))
+            cmbP_KODS_Name.SelectedItem = cmbP_KODS_Name.Items.Cast(Of System.Data.DataRowView)().FirstOrDefault(Function(m) m(0) = CDec(row.Item("P_KODS")))
+        End If
 
         ' As above, only DBNull leaves this unchecked.
         chkPRIZ_NOT_USE.Checked = If(Not IsDBNull(row.Item("PRIZ_NOT_USE")), True, False)
