@@ -36,9 +36,8 @@ Partial Public Class FrmUK_Contract
             sections.Rows.Add("Справочная информация", "DOP")
             sections.Rows.Add("Ежедневная передача (4512-У)", "4512U")
             ' This reads the contract code as it stands when the method runs. The 172U entry
-            ' appears only when its first character is "1" or "9". Substring(0, 1) throws if the
-            ' combo text is empty, so a contract code must already be shown.
-            If cmbContractCode.Text.Substring(0, 1) = "1" Or cmbContractCode.Text.Substring(0, 1) = "9" Then sections.Rows.Add("Информация о соблюдении порядка оплаты поставки природного газа", "172U")
+            ' appears only when its first character is "1" or "9"; a new card, with no code yet, has none.
+            If cmbContractCode.Text.StartsWith("1") Or cmbContractCode.Text.StartsWith("9") Then sections.Rows.Add("Информация о соблюдении порядка оплаты поставки природного газа", "172U")
 
         End If
 

@@ -437,9 +437,9 @@ Partial Public Class FrmUK_Contract
     Catch ex As Exception
       If Not String.IsNullOrEmpty(ex.Message) Then Message.Warning(ex.Message, Me.Text)
       If sMark.Length > 0 AndAlso Not tabs.Contains(ErrorTab) Then
-        ' If the failing tab is not among the visible tabs, the section whose MARK equals the
-        ' first two characters of sMark is selected. "R1" gives "R1" and "DOP" gives "DO".
-        cmbVBKSection.SelectedItem = cmbVBKSection.Items.Cast(Of DataRowView).First(Function(dr As DataRowView) CStr(dr("MARK")) = sMark.Substring(0, 2))
+        ' If the failing tab is not among the visible tabs, the section whose Value is sMark
+        ' ("R1" or "DOP") is selected.
+        cmbVBKSection.SelectedItem = cmbVBKSection.Items.Cast(Of DataRowView).First(Function(dr As DataRowView) CStr(dr("Value")) = sMark)
       End If
       tabs.SelectedTab = ErrorTab
       If Not ErrorControl Is Nothing Then VK.SelectTextInControl(ErrorControl)

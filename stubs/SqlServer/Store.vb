@@ -100,6 +100,7 @@ Public Class SqlStore
             If name = "DOCUMENTS_CLOSE_OPEN" Then Return CloseOpenDocuments(args)
             If name.EndsWith("_SAVE_VALUE") Then Return SaveValue(name.Substring(0, name.Length - "_SAVE_VALUE".Length), args)
             If name = "PS_SELECT_DOUBLE" Then Return DoubleContracts()
+            If name = "MAKE_N_PS" Then Return NewContractNumber(args)
             Dim listed = Raspred(name, args)
             If listed IsNot Nothing Then Return listed
             Dim info As ProcInfo = Nothing
@@ -287,7 +288,7 @@ Public Class SqlStore
 
     ''' <summary>A column the selecting procedures compute, not stored: the days left to D_END (KOL_DAY, 0 without
     ''' one), the user's mark PR_SELECT (0, none made), the sum of a PD or payment distributed (SUMK_RASP) and left
-    ''' (SUMK_OSTATOK); any other is NULL.</summary>
+    ''' (SUMK_OSTATOK), whether a contract is free for a new UK (PR_READY_SELECT) and its last addendum (PR_LAST); any other is NULL.</summary>
     Private Function Computed(column As String, r As Dictionary(Of String, Object)) As Object
         Select Case column.ToUpperInvariant()
             Case "SUMK_RASP", "SUMK_RASP_PD"
@@ -299,6 +300,14 @@ Public Class SqlStore
                 Return If(TypeOf d Is Date, CInt((DirectCast(d, Date).Date - Today).TotalDays), 0)
             Case "PR_SELECT"
                 Return 0
+            Case "PR_READY_SELECT"
+                ' A contract is ready to be chosen for a new UK while no UK names it.
+                Dim ps As Table = Nothing
+                Return If(tables.TryGetValue("PS", ps) AndAlso ps.Rows.Any(Function(x) Normal(Cell(x, "DOG_ID")) = Normal(Cell(r, "DOG_ID"))), DBNull.Value, CObj(1))
+            Case "PR_LAST"
+                ' The last addendum of a contract: no row of its DOG_ID with a higher DOG_NPP.
+                Dim dogovor As Table = Nothing
+                Return If(tables.TryGetValue("DOGOVOR", dogovor) AndAlso dogovor.Rows.Any(Function(x) Normal(Cell(x, "DOG_ID")) = Normal(Cell(r, "DOG_ID")) AndAlso Amount(Cell(x, "DOG_NPP")) > Amount(Cell(r, "DOG_NPP"))), 0, 1)
         End Select
         Return Answer(column, Nothing, Nothing, Nothing, NoArgs)
     End Function
@@ -621,6 +630,23 @@ Public Class SqlStore
     End Function
 
     ''' <summary>PS_SELECT_DOUBLE: the registered contracts (no D_CLOSE) whose number another registered contract has too.</summary>
+    ''' <summary>MAKE_N_PS: the first part of a new unique number, the year and month of @BASE_DATE (YYMM) and the next
+    ''' four-digit number after the numbers of that month.</summary>
+    Private Function NewContractNumber(args As List(Of SqlArg)) As CallResult
+        Dim passed = args.ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim month = TdsType.ToDate(passed("BASE_DATE")).ToString("yyMM", CultureInfo.InvariantCulture)
+        Dim t As Table = Nothing
+        If Not tables.TryGetValue("PS", t) Then t = New Table()
+        Dim last = t.Rows.Select(Function(r) TdsType.ToText(Cell(r, "N_PS"))).Where(Function(n) n.Length >= 8 AndAlso n.StartsWith(month) AndAlso IsNumeric(n.Substring(4, 4))).
+            Select(Function(n) CInt(n.Substring(4, 4))).DefaultIfEmpty(0).Max()
+        Dim rs As New ResultSet()
+        rs.Columns.Add("N_PS")
+        rs.Rows.Add(New Object() {month & (last + 1).ToString("0000")})
+        Dim res As New CallResult()
+        res.Sets.Add(rs)
+        Return res
+    End Function
+
     Private Function DoubleContracts() As CallResult
         Dim t As Table = Nothing
         If Not tables.TryGetValue("PS", t) Then t = New Table()

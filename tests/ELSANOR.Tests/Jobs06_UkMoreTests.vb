@@ -71,4 +71,49 @@ Public Class Jobs06_UkMoreTests
         End Using
     End Sub
 
+    ''' <summary>A dialog of type T the program opens, handled once by the user's step.</summary>
+    Private Shared Sub WhenOpen(Of T As Form)(work As System.Action(Of T))
+        Dim watch As New Timer With {.Interval = 100}
+        AddHandler watch.Tick,
+            Sub()
+                Dim f = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Visible AndAlso x.Modal)
+                If f Is Nothing Then Return
+                watch.Stop()
+                watch.Dispose()
+                work(f)
+            End Sub
+        watch.Start()
+    End Sub
+
+    <Fact>
+    Public Sub RegisterTradeContract_SavesTheNewUKWithItsGeneratedNumber() ' 6.2
+        Using jobs As New DocumentJobs(db)
+            jobs.Rows("RESIDENTS_UPDATE", "@RESIDENT_ID", jobs.ResidentID, "@TYPE", "U", "@DGR", New Date(2010, 1, 15), "@OGRN", "1027700000001", "@INN", "7700000001", "@KPP", "770001001")
+            Dim partner = jobs.Insert("IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", jobs.ResidentID, "@NAMEP", "Lieferant GmbH", "@KODS", "276", "@TYPE", "1", "@NAME_TYPE", "Юридическое лицо")
+            Dim dog = jobs.Insert("DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", jobs.ResidentID, "@DOG_NPP", 1, "@LAST_DOG_NPP", 1, "@IS_CONTRACT", 1,
+                                  "@VID_KONTR", "1", "@PARTNER_ID", partner, "@N_KONTR", "К-1", "@D_KONTR", New Date(2024, 1, 10), "@KVALK", "840",
+                                  "@SUMK", 1000D, "@NAMEV", "Доллар США", "@D_END", New Date(2025, 12, 31))
+            Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+
+            jobs.Driving(Of FrmUK_Contract)(Sub() frm.Add(True),
+                Sub(card) OnCard(card, Sub()
+                                           Dim code = CType(Field(card, "cmbContractCode"), ComboBox)
+                                           code.SelectedIndex = code.FindString("1")
+                                           Dim resident = CType(Field(card, "cmbPR_RES"), ComboBox)
+                                           resident.SelectedIndex = resident.FindString("1")
+                                           Dim way = CType(Field(card, "cmbTYPE_DOC_PRED"), ComboBox)
+                                           way.SelectedIndex = way.FindString("2")
+                                           Field(card, "tbDATE_DOC_PRED").Text = Common.gBaseDate.ToString("dd.MM.yyyy")
+                                           WhenOpen(Of FrmDogovorSelection)(Sub(f) DocumentJobs.Handler(f, "btnSelect_Click", f, EventArgs.Empty))
+                                           DocumentJobs.Handler(card, "btnDogovorSelect_Click", card, EventArgs.Empty)
+                                           DocumentJobs.Handler(card, "btnSave_Click", card, EventArgs.Empty)
+                                       End Sub), DialogResult.Yes)
+
+            Assert.Equal("Информация о постановке на учёт контракта добавлена в базу данных.", jobs.Messages.Last())
+            Dim uk = jobs.Rows("UK_SELECT", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single()
+            Assert.Equal(Common.gBaseDate.ToString("yyMM") & "0001/1000/0000/1/1", CStr(uk("N_PS")))
+            Assert.Equal(dog, CInt(uk("DOG_ID")))
+        End Using
+    End Sub
+
 End Class
