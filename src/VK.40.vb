@@ -3,10 +3,9 @@ Imports BCCAS
 Partial Module VK
 
     ''' <summary>
-    ''' Holds every folder made by CreateTemporaryDirectory, so it must be initialised before the
-    ''' first call.
+    ''' Holds every folder made by CreateTemporaryDirectory.
     ''' </summary>
-    Public listTemporaryDirectory As List(Of String)
+    Public listTemporaryDirectory As New List(Of String)
 
 #Region "СРАВНЕНИЕ СУММЫ ПЛАТЕЖЕЙ И КОЛИЧЕСТВА ПЛАТЕЖЕЙ В ФАЙЛЕ С ТЕКСТОВОЙ РЕМАРКОЙ"
     ''' <summary>

@@ -1,0 +1,123 @@
+' Group 13 of notes/jobs.md: the jobs that build files for the Bank of Russia and FTS from lists a database procedure
+' selects (6406-У, 4927-У, 4498-У, 788-П). The procedure's selection is seeded as the test's own rows; the test checks
+' what the program's code does with them: the files it writes, their names and contents, its journal rows. Archives
+' need ARJ32.EXE, a Windows program not shipped: those steps end at the program's own message.
+Imports System.IO
+Imports System.Reflection
+
+<Collection("Database")>
+Public Class Jobs13_BuildTests
+    Private ReadOnly db As DatabaseFixture
+
+    Public Sub New(db As DatabaseFixture)
+        Me.db = db
+    End Sub
+
+    Private Shared Function NewFolder() As String
+        Dim folder = Path.Combine(Path.GetTempPath(), "cb13b_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Return folder
+    End Function
+
+    ''' <summary>A client with one contract (УК) registered with this bank; its number is new.</summary>
+    Private Function ClientWithUk(ByRef nPs As String, ByRef psID As Integer) As Integer
+        Dim name = "ООО «ВБК " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@INN", "7701000013", "@TYPE", "U")
+        nPs = (New Random().Next(10000000, 99999999)).ToString() & "/1000/0000/1/1"
+        psID = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", nPs, "@NAMER", name,
+                      "@D_PS", New Date(2024, 2, 1), "@PRIZ_138", "2", "@IS_CONTRACT", 1)
+        Insert(db.ConnectionString(), "IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", client, "@NAMEP", "Partner GmbH", "@KODS", "276", "@NAMES", "ГЕРМАНИЯ")
+        Insert(db.ConnectionString(), "PS_PEREVOD_INSERT", "@PEREVOD_ID", "@RESIDENT_ID", client, "@PS_ID", psID, "@REGNB", "1000/0000",
+               "@D_OFORM_PEREVOD", New Date(2024, 2, 1))
+        Return client
+    End Function
+
+    ' 13.17 6406-У → ВБК (контракты), строка 13: the UK the list procedure selects for the period gets its VBK written
+    ' under the 6406-У name, found valid in the protocol and logged as sent; without ARJ32.EXE the programme copies the
+    ' files to the chosen folder under the archive's name and says so. (The credit agreements' item takes the same path.)
+    <Fact>
+    Public Sub VbkLine13_WritesTheSelectedUksVbkAndLogsIt()
+        Dim nPs As String = Nothing, psID As Integer
+        Dim client = ClientWithUk(nPs, psID)
+        Dim folder = NewFolder(), protocols = NewFolder()
+        Dim period As Object() = Nothing
+        Dim main = MainWindow()
+        Dim kept = Common.gPathProtokol
+        Common.gPathProtokol = protocols
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmSendCB_s10a)(
+                Sub(f)
+                    ' The procedure's selection for the period shown: this UK, on the bank's books.
+                    period = {CInt(f.cmbYear.Text), f.cmbMonth.SelectedIndex + 1, f.cmbPeriod.SelectedIndex + 1}
+                    Rows(db.ConnectionString(), "VBK_LIST_TO_CB_S8A_INSERT", "@YEAR", period(0), "@MONTH", period(1), "@DEKADE", period(2), "@VBK_TYPE", 0,
+                         "@RESIDENT_ID", client, "@PS_ID", psID, "@N_PS", nPs, "@STATUS", 1)
+                    f.tbFilePath.Text = folder
+                    f.btnReport.PerformClick()
+                End Sub)
+                Run(main, "mnuVBKContract_s10a_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Всего обработано ВБК : 1") AndAlso t.Contains("Архив с ВБК не сформирован из-за ошибки.") AndAlso
+                                    t.Contains("Сформированные файлы ВБК скопированы в каталог"))
+                Assert.Contains(answers.Texts, Function(t) t.Contains("ARJ32.EXE") AndAlso t.Contains("Архивный файл не сформирован."))
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathProtokol = kept
+            Rows(db.ConnectionString(), "VBK_LIST_TO_CB_S8A_DELETE", "@RESIDENT_ID", client, "@PS_ID", psID)
+        End Try
+        Dim name = "VBK" & nPs.Substring(0, 8) & "_1000_0000_1_1_1000_0000.xml"
+        Dim copied = Path.Combine(folder, "VBK10000000_" & Format(Common.gBaseDate, "yyMMdd"))
+        Dim xml = File.ReadAllText(Path.Combine(copied, name))
+        Assert.Contains("file=""" & name & """", xml)
+        Assert.Contains("<Pasport>" & nPs & "</Pasport>", xml)
+        Assert.Contains("<D101>Partner GmbH</D101>", xml)
+        Assert.True(File.Exists(Path.Combine(copied, "re_VBK10000000_" & Format(Common.gBaseDate, "yyMMdd") & ".txt")))
+        Dim protocol = File.ReadAllText(Path.Combine(protocols, "VBK" & Format(Common.gBaseDate, "yyyyMMdd") & ".txt"), Text.Encoding.Default)
+        Assert.Contains(nPs & "   " & name & "  Соответствует", protocol)
+        Dim logged = Rows(db.ConnectionString(), "SEND_LOG_VBK_4212U_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CInt(r("PS_ID")) = psID)
+        Assert.Equal({2, 0, period(0), period(1), period(2)}, {CInt(logged("REPORT_TYPE")), CInt(logged("VBK_TYPE")), CInt(logged("YEAR")), CInt(logged("MONTH")), CInt(logged("DEKADE"))})
+    End Sub
+
+    ' 13.18 6406-У → ВБК (контракты), строка 141: the UK closed in the interval that the list procedure selects is listed;
+    ' its VBK is written, found valid in the protocol and logged with the archive's number of the day; without
+    ' ARJ32.EXE no archive is made. (The credit agreements' item takes the same path.)
+    <Fact>
+    Public Sub VbkLine141_WritesTheClosedUksVbkAndLogsIt()
+        Dim nPs As String = Nothing, psID As Integer
+        Dim client = ClientWithUk(nPs, psID)
+        Dim closed = Common.gBaseDate.Date
+        Rows(db.ConnectionString(), "VBK_LIST_TO_CB_S102_INSERT", "@TYPE_PS", 0, "@RESIDENT_ID", client, "@PS_ID", psID, "@N_PS", nPs,
+             "@D_PS", New Date(2024, 2, 1), "@D_CLOSE", closed, "@O_CLOSE", "6.1.1", "@ARJ_NPP", 3)
+        Dim protocols = NewFolder()
+        Dim listed As New List(Of String)
+        Dim written As String = Nothing
+        Dim main = MainWindow()
+        Dim kept = {Common.gPathProtokol, Common.gPathCentralBank}
+        Common.gPathProtokol = protocols
+        Common.gPathCentralBank = NewFolder()
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmSendCB_s102)(
+                Sub(f)
+                    listed.AddRange(f.gridPS.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("N_PS").FormattedValue)))
+                    f.btnGo.PerformClick()
+                    written = CStr(f.GetType().GetField("gPathVBK", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
+                End Sub)
+                Run(main, "mnuVBKContract_s102_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Всего обработано Ведомостей банковского контроля : 1") AndAlso
+                                    t.Contains("Архив с Ведомостями банковского контроля не сформирован из-за ошибки."))
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathProtokol = kept(0)
+            Common.gPathCentralBank = kept(1)
+            Rows(db.ConnectionString(), "VBK_LIST_TO_CB_S102_DELETE", "@RESIDENT_ID", client, "@PS_ID", psID)
+        End Try
+        Assert.Contains(nPs, listed)
+        Dim name = "VBK" & nPs.Substring(0, 8) & "_1000_0000_1_1_1000_0000.xml"
+        Assert.Contains("<Pasport>" & nPs & "</Pasport>", File.ReadAllText(Path.Combine(written, name)))
+        Dim protocol = File.ReadAllText(Path.Combine(protocols, "ZVBK" & Format(Common.gBaseDate, "yyyyMMdd") & "_03.TXT"), Text.Encoding.Default)
+        Assert.Contains(nPs & "   " & name & "  Соответствует", protocol)
+        Dim logged = Rows(db.ConnectionString(), "SEND_LOG_VBK_4212U_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CInt(r("PS_ID")) = psID)
+        Assert.Equal({1, 0, closed.Year, closed.Month, 3}, {CInt(logged("REPORT_TYPE")), CInt(logged("VBK_TYPE")), CInt(logged("YEAR")), CInt(logged("MONTH")), CInt(logged("ARJ_NPP"))})
+    End Sub
+
+End Class
