@@ -120,4 +120,82 @@ Public Class Jobs13_BuildTests
         Assert.Equal({1, 0, closed.Year, closed.Month, 3}, {CInt(logged("REPORT_TYPE")), CInt(logged("VBK_TYPE")), CInt(logged("YEAR")), CInt(logged("MONTH")), CInt(logged("ARJ_NPP"))})
     End Sub
 
+    ' 13.19 4927-У (скрыт) → ВБК (контракты), пункт 14: for the last decade of March 2021 the UK the list procedure selects
+    ' gets its VBK under the 4927-У name, found valid in the protocol and logged as sent (report type 0); without
+    ' ARJ32.EXE no archive is made. (The credit agreements' item takes the same path.)
+    <Fact>
+    Public Sub VbkPoint14_WritesTheSelectedUksVbkAndLogsIt()
+        Dim nPs As String = Nothing, psID As Integer
+        Dim client = ClientWithUk(nPs, psID)
+        Rows(db.ConnectionString(), "VBK_LIST_TO_CB_S8A_INSERT", "@YEAR", 2021, "@MONTH", 3, "@DEKADE", 3, "@VBK_TYPE", 0,
+             "@RESIDENT_ID", client, "@PS_ID", psID, "@N_PS", nPs, "@STATUS", 1)
+        Dim folder = NewFolder(), protocols = NewFolder()
+        Dim main = MainWindow()
+        Dim kept = Common.gPathProtokol
+        Common.gPathProtokol = protocols
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmSendCB_s8A)(
+                Sub(f)
+                    f.cmbYear.SelectedItem = "2021"
+                    f.cmbMonth.SelectedIndex = 2
+                    f.cmbDekade.SelectedIndex = 2
+                    f.tbFilePath.Text = folder
+                    f.btnReport.PerformClick()
+                End Sub)
+                Run(main, "mnuVBKContract_s8A_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Всего обработано Ведомостей банковского контроля : 1") AndAlso
+                                    t.Contains("- без ошибок : 1") AndAlso t.Contains("Архив с Ведомостями банковского контроля не сформирован из-за ошибки."))
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathProtokol = kept
+            Rows(db.ConnectionString(), "VBK_LIST_TO_CB_S8A_DELETE", "@RESIDENT_ID", client, "@PS_ID", psID)
+        End Try
+        Dim name = "VBK" & nPs.Substring(0, 8) & "_1000_0000_1_1_1000_0000.xml"
+        Dim protocol = File.ReadAllText(Path.Combine(protocols, "VBK" & Format(Common.gBaseDate, "yyyyMMdd") & ".txt"), Text.Encoding.Default)
+        Assert.Contains("3 декада март 2021 г.", protocol)
+        Assert.Contains(nPs & "   " & name & "  Соответствует", protocol)
+        Assert.Empty(Directory.GetFiles(folder))
+        Dim logged = Rows(db.ConnectionString(), "SEND_LOG_VBK_4212U_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CInt(r("PS_ID")) = psID)
+        Assert.Equal({0, 0, 2021, 3, 3}, {CInt(logged("REPORT_TYPE")), CInt(logged("VBK_TYPE")), CInt(logged("YEAR")), CInt(logged("MONTH")), CInt(logged("DEKADE"))})
+    End Sub
+
+    ' 13.19 4927-У (скрыт) → Формирование транспортного файла, строка 124: the folder's VBK archives of this bank are listed
+    ' (another bank's not); the heading file names the chosen archive and the report date; packing needs ARJ32.EXE,
+    ' which the programme reports missing.
+    <Fact>
+    Public Sub TransportFile_ListsTheBanksArchivesAndWritesTheHeading()
+        ReadBCCASSET()
+        Dim archives = NewFolder(), target = NewFolder()
+        Dim own = "ZVBK10000000_261210_01.ARJ"
+        File.WriteAllText(Path.Combine(archives, own), "arj")
+        File.WriteAllText(Path.Combine(archives, "ZVBK20000000_261210_01.ARJ"), "arj")
+        Dim listed As New List(Of String)
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmSendCB_ARJ)(
+                Sub(f)
+                    f.tbFilePathWithArc.Text = archives
+                    Run(f, "FillGridArch")
+                    listed.AddRange(f.gridArch.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("FileName").FormattedValue)))
+                    f.tbFilePath.Text = target
+                    f.tbReportDate.Text = "10.12.2026"
+                    f.gridArch.ChooseAllRows(True)
+                    f.btnCreateArch.PerformClick()
+                End Sub)
+                Run(main, "mnuVBKTransportArch_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("ARJ32.EXE") AndAlso t.Contains("Архивный файл не сформирован."))
+            End Using
+        Finally
+            CloseMainWindow()
+        End Try
+        Assert.Equal({own}, listed)
+        Dim heading = XDocument.Load(Path.Combine(archives, "заголовок.xml"))
+        Dim data = heading.Root.Element("Сведения").Element("Данные")
+        Assert.Equal("VBKClose", CStr(heading.Root.Element("Сведения").Attribute("Код")))
+        Assert.Equal("1000", CStr(heading.Root.Element("Сведения").Element("Отправитель").Attribute("РегНомер")))
+        Assert.Equal("2026-12-10", CStr(data.Attribute("ОтчетнаяДата")))
+        Assert.Equal({own}, data.Elements("Файл").Select(Function(x) CStr(x.Attribute("Имя"))))
+    End Sub
+
 End Class
