@@ -198,4 +198,108 @@ Public Class Jobs13_BuildTests
         Assert.Equal({own}, data.Elements("Файл").Select(Function(x) CStr(x.Attribute("Имя"))))
     End Sub
 
+    ''' <summary>A payment of a new client with one declaration (ДТ) linked to it: (client, payment, ДТ).</summary>
+    Private Function PaymentWithDt(nd As String) As Integer()
+        Dim name = "ООО «788 " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@INN", "7701000788")
+        Dim payment = Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@D_REFER", Common.gBaseDate.Date, "@SUMP", 1500D, "@VALP", "840")
+        Dim dt = Insert(db.ConnectionString(), "OPLATA_DT_INSERT", "@DT_ID", "@RESIDENT_ID", client, "@OPL_ID", payment, "@ND", nd, "@STATUS_DT", 0)
+        Return {client, payment, dt}
+    End Function
+
+    ' 13.29 788-П → Формирование запросов информации о ДТ: the client's payment with its ДТ that the list procedure selects is
+    ' chosen; its ДТ is marked as queried and the query the database composes is written under its name, declared
+    ' windows-1251; the performer's details are kept for the next time.
+    <Fact>
+    Public Sub DtQuery_MarksTheChosenDtAndWritesTheQuery()
+        Dim nd = "10702010/" & Format(Common.gBaseDate, "ddMMyy") & "/" & New Random().Next(1000000, 9999999)
+        Dim ids = PaymentWithDt(nd)
+        Rows(db.ConnectionString(), "P788_INFO_INSERT", "@SELECT_FLAG", False, "@RESIDENT_ID", ids(0), "@OPL_ID", ids(1), "@DT_ID", ids(2), "@ND", nd, "@STATUS_DT", 0, "@NPP", 1)
+        ' What P788_QUERY_MAKE composes from the marked ДТ for this performer.
+        Dim bank = "Банк " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim fileName = "ZDT" & New Random().Next(100000, 999999) & ".xml"
+        Rows(db.ConnectionString(), "P788_QUERY_INSERT", "@BANK_NAME", bank, "@QUERY_FILENAME", fileName,
+             "@QUERY_XML", "<Запрос><ДТ РегНомер=""" & nd & """/></Запрос>")
+        Dim folder = NewFolder()
+        Dim listed As New List(Of String)
+        Dim main = MainWindow()
+        Dim kept = Common.gPathToZAPROS788P
+        Common.gPathToZAPROS788P = folder
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm788P_ZAPROS)(
+                Sub(f)
+                    Dim residents = CType(f.GetType().GetField("DS_Residents", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), DataSet).Tables(0).Rows.Cast(Of DataRow).ToList()
+                    f.cmbResidents.SelectedIndex = residents.FindIndex(Function(r) CInt(r("RESIDENT_ID")) = ids(0)) + 1
+                    f.btnSelect.PerformClick()
+                    Dim list = CType(f.GetType().GetField("DSXml", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), DataSet).Tables(0)
+                    listed.AddRange(list.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("ND"))))
+                    f.tbNAMEB.Text = bank
+                    f.tbFIO_F.Text = "Иванов" : f.tbFIO_I.Text = "Иван" : f.tbDOL.Text = "Специалист" : f.tbTEL.Text = "100-00-00"
+                    f.btnSelectAll.PerformClick()
+                    f.btnMakeXML.PerformClick()
+                End Sub)
+                Run(main, "mnu788P_Zapros_Make_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Запрос по выбранным из списка ДТ сформирован и записан в каталог:"))
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathToZAPROS788P = kept
+            Rows(db.ConnectionString(), "P788_INFO_DELETE", "@DT_ID", ids(2))
+        End Try
+        Assert.Equal({nd}, listed)
+        Dim query = XDocument.Load(Path.Combine(folder, fileName))
+        Assert.Equal("windows-1251", query.Declaration.Encoding)
+        Assert.Equal(nd, CStr(query.Root.Element("ДТ").Attribute("РегНомер")))
+        Dim marked = Rows(db.ConnectionString(), "OPLATA_DT_SELECT", "@RESIDENT_ID", ids(0), "@OPL_ID", ids(1)).Rows.Cast(Of DataRow).Single()
+        Assert.Equal(1, CInt(marked("STATUS_DT")))
+        Assert.Equal(bank, INIFILES.GetPrivateIni(Common.gAppName, "1_788P_ZAPROS_NAMEB", Common.gBCCASSETFileName))
+    End Sub
+
+    ' 13.33 788-П → ФТС → Формирование электронных сообщений с информацией о зачислении: the client's payment the list
+    ' procedure selects is chosen; its ДТ take the «ЭС сформировано» status and the message the database composes is
+    ' written under its name, declared windows-1251.
+    <Fact>
+    Public Sub CreditingMessage_MarksThePaymentAndWritesTheMessage()
+        Dim nd = "10702010/" & Format(Common.gBaseDate, "ddMMyy") & "/" & New Random().Next(1000000, 9999999)
+        Dim ids = PaymentWithDt(nd)
+        Rows(db.ConnectionString(), "P788_OPLATA_INFO_INSERT", "@SELECT_FLAG", False, "@RESIDENT_ID", ids(0), "@OPL_ID", ids(1), "@NPP", 1,
+             "@D_REFER", Common.gBaseDate.Date, "@VALP", "840", "@SUMP", 1500D)
+        Dim bank = "Банк " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim fileName = "ZES" & New Random().Next(100000, 999999) & ".xml"
+        Rows(db.ConnectionString(), "P788_ES_INSERT", "@BANK_NAME", bank, "@ES_FILENAME", fileName,
+             "@ES_XML", "<ЭС><Зачисление Сумма=""1500.00""/></ЭС>")
+        Dim folder = NewFolder()
+        Dim listed As New List(Of Integer)
+        Dim main = MainWindow()
+        Dim kept = Common.gPathToES788P
+        Common.gPathToES788P = folder
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm788P_ES)(
+                Sub(f)
+                    Dim residents = CType(f.GetType().GetField("DS_Residents", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), DataSet).Tables(0).Rows.Cast(Of DataRow).ToList()
+                    f.cmbResidents.SelectedIndex = residents.FindIndex(Function(r) CInt(r("RESIDENT_ID")) = ids(0)) + 1
+                    f.btnSelect.PerformClick()
+                    Dim list = CType(f.GetType().GetField("DSXml", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), DataSet).Tables(0)
+                    listed.AddRange(list.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("OPL_ID"))))
+                    f.tbNAMEB.Text = bank
+                    f.tbFIO_F.Text = "Иванов" : f.tbFIO_I.Text = "Иван" : f.tbDOL.Text = "Специалист" : f.tbTEL.Text = "100-00-00"
+                    f.btnSelectAll.PerformClick()
+                    f.btnMakeXML.PerformClick()
+                End Sub)
+                Run(main, "mnu788P_ES_Make_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("ЭС по выбранным из списка зачислениям сформирован и записан в каталог:"))
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathToES788P = kept
+            Rows(db.ConnectionString(), "P788_OPLATA_INFO_DELETE", "@OPL_ID", ids(1))
+        End Try
+        Assert.Equal({ids(1)}, listed)
+        Dim message = XDocument.Load(Path.Combine(folder, fileName))
+        Assert.Equal("windows-1251", message.Declaration.Encoding)
+        Assert.Equal("1500.00", CStr(message.Root.Element("Зачисление").Attribute("Сумма")))
+        Dim marked = Rows(db.ConnectionString(), "OPLATA_DT_SELECT", "@RESIDENT_ID", ids(0), "@OPL_ID", ids(1)).Rows.Cast(Of DataRow).Single()
+        Assert.Equal(7, CInt(marked("STATUS_DT")))
+    End Sub
+
 End Class
