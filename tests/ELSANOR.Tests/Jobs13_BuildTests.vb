@@ -302,4 +302,52 @@ Public Class Jobs13_BuildTests
         Assert.Equal(7, CInt(marked("STATUS_DT")))
     End Sub
 
+    ' 13.23 4498-У → Формирование ЭВБК и архивных файлов: for the decade's violation of 173-ФЗ art. 19 on a contract, the
+    ' electronic VBK of the UK is written under its name and listed for the archive; the archive needs ARJ32.EXE, which the
+    ' programme reports missing, registering no archive.
+    <Fact>
+    Public Sub ElectronicVbk_WritesTheViolatingUksVbk()
+        Dim nPs As String = Nothing, psID As Integer
+        Dim client = ClientWithUk(nPs, psID)
+        Dim violation = Insert(db.ConnectionString(), "VIOLATIONS_INSERT", "@VIOLATION_ID", "@YEAR", "2025", "@MONTH", "06", "@DECADE", 1,
+                               "@RESIDENT_ID", client, "@PS_ID", psID, "@SPR_PS_ID", psID, "@N_PS", nPs, "@DATE_VIOLATION", New Date(2025, 6, 5),
+                               "@KOD_VAL", "840", "@SUM_VIOLATION", 1000D, "@N_ACCEPT_AKT", "173-ФЗ", "@N_PUNKT", "статья 19, часть 1, пункт 1",
+                               "@PR_USER_ADD", "Рекомендовано системой", "@PS_IV_I_ID", 1, "@VIOLATION_NPP", 1, "@PR_TO_REPORT", 1)
+        Dim vbk = NewFolder(), archives = NewFolder()
+        Dim listed As New List(Of String)
+        Dim before = Rows(db.ConnectionString(), "U4498_ARHVBK_SELECT").Rows.Count
+        Dim main = MainWindow()
+        Dim kept = {Common.gPathToVBK4498U, Common.gPathToARJ4498U_VBK}
+        Common.gPathToVBK4498U = vbk
+        Common.gPathToARJ4498U_VBK = archives
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm4498U_EVBK)(
+                Sub(f)
+                    f.cmbYear.SelectedItem = "2025"
+                    f.cmbMonth.SelectedIndex = 5
+                    f.cmbDecade.SelectedIndex = 0
+                    f.btnMakeVBK.PerformClick()
+                    listed.AddRange(f.gridVBK.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("UNK").FormattedValue)))
+                    f.tbNUM_F.Text = "1"
+                    f.gridVBK.ChooseAllRows(True)
+                    f.btnMakeFile.PerformClick()
+                End Sub)
+                Run(main, "mnu4498U_MakeVBK_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("- обработано c ошибками    :   0"))
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Не найден файл") AndAlso t.Contains("ARJ32.EXE"))
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathToVBK4498U = kept(0)
+            Common.gPathToARJ4498U_VBK = kept(1)
+            Rows(db.ConnectionString(), "VIOLATIONS_DELETE", "@VIOLATION_ID", violation)
+        End Try
+        Dim name = "VBK" & nPs.Substring(0, 8) & "_1000_0000_1_1_1000_0000.xml"
+        Dim xml = File.ReadAllText(Path.Combine(vbk, name))
+        Assert.Contains("<Pasport>" & nPs & "</Pasport>", xml)
+        Assert.Contains(nPs, listed)
+        Assert.Empty(Directory.GetFiles(archives))
+        Assert.Equal(before, Rows(db.ConnectionString(), "U4498_ARHVBK_SELECT").Rows.Count)
+    End Sub
+
 End Class
