@@ -350,4 +350,56 @@ Public Class Jobs13_BuildTests
         Assert.Equal(before, Rows(db.ConnectionString(), "U4498_ARHVBK_SELECT").Rows.Count)
     End Sub
 
+    ' 13.24 4498-У → Формирование ЭСПД и архивных файлов: the decade's violation with its certificate (СПД) is listed; its
+    ' electronic copy is made from the certificate's print, kept and matched to the violation; the ЭСПД is written under
+    ' its name into the day's folder; the archive needs ARJ32.EXE, which the programme reports missing.
+    <Fact>
+    Public Sub Espd_MakesTheCopyAndWritesTheEspd()
+        Dim nPs As String = Nothing, psID As Integer
+        Dim client = ClientWithUk(nPs, psID)
+        Dim violation = Insert(db.ConnectionString(), "VIOLATIONS_INSERT", "@VIOLATION_ID", "@YEAR", "2025", "@MONTH", "07", "@DECADE", 1,
+                               "@RESIDENT_ID", client, "@PS_ID", psID, "@N_PS", nPs, "@PD_ID", 1, "@SPR_ID", 1, "@NPP", 1,
+                               "@D_PRED", New Date(2025, 7, 3), "@D_DOC", New Date(2025, 6, 30), "@VIOLATION_NPP", 1, "@N_ACCEPT_AKT", "173-ФЗ")
+        Dim espd = NewFolder(), archives = NewFolder()
+        Dim listed As New List(Of Integer)
+        Dim main = MainWindow()
+        Dim kept = Common.gPathTemp
+        Common.gPathTemp = NewFolder()
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm4498U_ESPD)(
+                Sub(f)
+                    f.cmbYear.SelectedItem = "2025"
+                    f.cmbMonth.SelectedIndex = 6
+                    f.cmbDecade.SelectedIndex = 0
+                    Run(f, "FillgridSPD")
+                    listed.AddRange(f.gridSPD.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("VIOLATION_ID").Value)))
+                    f.gridSPD.ChooseAllRows(True)
+                    f.btnCreateECopy.PerformClick()
+                    f.tbNUM_F.Text = "1"
+                    f.tbDATE_O.Text = f.tbDATE_F.Text
+                    f.tbArchFolder.Text = archives
+                    f.tbESPDFolder.Text = espd
+                    f.gridSPD.ChooseAllRows(True)
+                    f.btnCreateArchive.PerformClick()
+                End Sub)
+                answers.Yes = True
+                Run(main, "mnu4498U_MakeESPD_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Формирование электронных копий и сопоставление с ними документов выполнено."))
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Не найден файл") AndAlso t.Contains("ARJ32.EXE"))
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathTemp = kept
+        End Try
+        Assert.Equal({violation}, listed)
+        Dim matched = Rows(db.ConnectionString(), "VIOLATIONS_SELECT", "@RESIDENT_ID", client).Rows.Cast(Of DataRow).Single()
+        Dim copy = Rows(db.ConnectionString(), "GRAFIC_FILES_SELECT_BY_ID", "@RESIDENT_ID", client, "@FILES_ID", CInt(matched("GF_FILES_ID"))).Rows(0)
+        Assert.Equal("SPR_CONFIRM", CStr(copy("TYPE_DOC")))
+        Dim name = "SPD" & nPs.Replace("/", "_") & "_1000_0000_20250703.PDF"
+        Dim written = Path.Combine(espd, Format(Date.Now, "dd.MM.yyyy"), name)
+        Assert.Equal(CType(copy("PIC"), Byte()).Take(CInt(New FileInfo(written).Length)).ToArray(), File.ReadAllBytes(written))
+        Assert.StartsWith("%PDF", Text.Encoding.ASCII.GetString(File.ReadAllBytes(written), 0, 4))
+        Assert.Empty(Directory.GetFiles(archives))
+    End Sub
+
 End Class
