@@ -402,4 +402,52 @@ Public Class Jobs13_BuildTests
         Assert.Empty(Directory.GetFiles(archives))
     End Sub
 
+    ' 13.25 4498-У → Формирование ЭС и архивных файлов: the message about the decade's violations that the database composes
+    ' and registers with its archive is written under its name into the day's folder, declared utf-8; the archive needs
+    ' ARJ32.EXE, which the programme reports missing, and it takes the archive it registered off the journal.
+    <Fact>
+    Public Sub ViolationsMessage_WritesTheMessageAndDropsTheUnmadeArchive()
+        ReadBCCASSET()
+        Dim messages = NewFolder(), archives = NewFolder(), protocols = NewFolder()
+        Dim bank = "Банк " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim day = Common.gBaseDate.Date
+        Dim osName = "OS" & New Random().Next(100000, 999999) & ".xml"
+        ' What U4498_ARHOS_MAKE_ARH_AND_ONE_OS registers and composes for the last decade of August 2025 and this performer.
+        Dim arjID = Insert(db.ConnectionString(), "U4498_ARHOS_INSERT", "@ARJ_ID", "@YEAR", "2025", "@MONTH", "08", "@DECADE", 3,
+                           "@DATE_F", day, "@DATE_O", day, "@ARJ_FILEPATH", archives, "@OS_PATH", messages & "\" & Format(Date.Now, "dd.MM.yyyy"),
+                           "@BANK_NAME", bank, "@DOLGNOST", "Специалист", "@FIO_F", "Иванов", "@FIO_I", "Иван", "@FIO_O", "", "@TELEFON", "100-00-00", "@EMAIL", "",
+                           "@NUM_ARJ", 1, "@ARJ_FILENAME", "AO1000_0000_20250831_001.ARJ", "@OS_FILENAME", osName,
+                           "@OS_XML", "<ЭС><Нарушение КодВал=""840""/></ЭС>")
+        Dim main = MainWindow()
+        Dim kept = Common.gPathProtokol
+        Common.gPathProtokol = protocols
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm4498U_ES)(
+                Sub(f)
+                    f.cmbYear.SelectedItem = "2025"
+                    f.cmbMonth.SelectedIndex = 7
+                    f.cmbDecade.SelectedIndex = 2
+                    f.tbNUM_F.Text = "1"
+                    f.tbDATE_O.Text = f.tbDATE_F.Text
+                    f.tbArchFolder.Text = archives
+                    f.tbESFolder.Text = messages
+                    f.tbNAMEB.Text = bank
+                    f.tbFIO_F.Text = "Иванов" : f.tbFIO_I.Text = "Иван" : f.tbFIO_O.Text = "" : f.tbDOL.Text = "Специалист"
+                    f.tbTEL.Text = "100-00-00" : f.tbEMAIL.Text = ""
+                    f.btnCreateArchive.PerformClick()
+                End Sub)
+                Run(main, "Mnu4498U_MakeES_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("ARJ32.EXE") AndAlso t.Contains("Архивный файл не сформирован."))
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathProtokol = kept
+        End Try
+        Dim message = XDocument.Load(Path.Combine(messages, Format(Date.Now, "dd.MM.yyyy"), osName))
+        Assert.Equal("utf-8", message.Declaration.Encoding)
+        Assert.Equal("840", CStr(message.Root.Element("Нарушение").Attribute("КодВал")))
+        Assert.Empty(Directory.GetFiles(archives))
+        Assert.DoesNotContain(Rows(db.ConnectionString(), "U4498_ARHOS_SELECT").Rows.Cast(Of DataRow), Function(r) CInt(r("ARJ_ID")) = arjID)
+    End Sub
+
 End Class
