@@ -450,4 +450,48 @@ Public Class Jobs13_BuildTests
         Assert.DoesNotContain(Rows(db.ConnectionString(), "U4498_ARHOS_SELECT").Rows.Cast(Of DataRow), Function(r) CInt(r("ARJ_ID")) = arjID)
     End Sub
 
+    ' 11.2 Форма 0409665 → «Подробности расчёта»: the lines of the report the database lists are offered; for a line of
+    ' section 1 chosen, one window with the section 1 details of the chosen month opens (none for section 2).
+    <Fact>
+    Public Sub F665Details_ShowsTheChosenSectionForTheMonth()
+        ' The lines of 0409665 as F665_3_GRAFS_SELECT lists them for all contracts (type 0).
+        Dim line1 = "1010 " & Guid.NewGuid().ToString("N").Substring(0, 6), line2 = "2010 " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Rows(db.ConnectionString(), "F665_3_GRAFS_INSERT", "@TYPE", "0", "@GRAFA", "1010", "@GRAFA_ALL", line1)
+        Rows(db.ConnectionString(), "F665_3_GRAFS_INSERT", "@TYPE", "0", "@GRAFA", "2010", "@GRAFA_ALL", line2)
+        Dim offered As New List(Of String), titles As New List(Of String)
+        Dim shown As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
+        Dim viewerOf = Function() CType(GetType(FrmReportViewer).GetField("Viewer", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), CrystalDecisions.Windows.Forms.CrystalReportViewer)
+        Dim text As String = Nothing
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers().
+                Answer(Of Frm665DetailsCalc)(
+                    Sub(f)
+                        f.cmbYear.SelectedItem = "2025"
+                        f.cmbMonth.SelectedIndex = 4
+                        offered.AddRange(f.ChkListGrafs.Items.Cast(Of Object).Select(Function(x) x.ToString()))
+                        f.ChkListGrafs.SetItemChecked(offered.IndexOf(line1), True)
+                        f.btnRun.PerformClick()
+                        titles.AddRange(Application.OpenForms.OfType(Of FrmReportViewer)().Select(Function(v) v.Text).Where(Function(t) t.StartsWith("Подробности расчёта")))
+                        shown = CType(viewerOf().ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
+                        text = viewerOf().Controls(0).Text
+                    End Sub).
+                Answer(Of Frm665_2018)(Sub(f) f.btnDetails.PerformClick())
+                answers.Yes = True
+                Run(main, "mnuF665_Click")
+            End Using
+        Finally
+            For Each f In Application.OpenForms.OfType(Of FrmReportViewer)().ToList()
+                f.Dispose()
+            Next
+            CloseMainWindow()
+        End Try
+        Assert.Contains(line1, offered)
+        Assert.Contains(line2, offered)
+        Assert.Equal({"Подробности расчёта раздела 1 отчёта по форме 0409665"}, titles)
+        Assert.IsType(Of F665_3_DETAILS_1)(shown)
+        Assert.Contains("MONTH = 05", text)
+        Assert.Contains("YEAR = 2025", text)
+    End Sub
+
 End Class
