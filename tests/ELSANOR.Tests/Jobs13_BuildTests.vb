@@ -394,6 +394,7 @@ Public Class Jobs13_BuildTests
         Assert.Equal({violation}, listed)
         Dim matched = Rows(db.ConnectionString(), "VIOLATIONS_SELECT", "@RESIDENT_ID", client).Rows.Cast(Of DataRow).Single()
         Dim copy = Rows(db.ConnectionString(), "GRAFIC_FILES_SELECT_BY_ID", "@RESIDENT_ID", client, "@FILES_ID", CInt(matched("GF_FILES_ID"))).Rows(0)
+        Rows(db.ConnectionString(), "VIOLATIONS_DELETE", "@VIOLATION_ID", violation)
         Assert.Equal("SPR_CONFIRM", CStr(copy("TYPE_DOC")))
         Dim name = "SPD" & nPs.Replace("/", "_") & "_1000_0000_20250703.PDF"
         Dim written = Path.Combine(espd, Format(Date.Now, "dd.MM.yyyy"), name)
@@ -485,6 +486,7 @@ Public Class Jobs13_BuildTests
                 f.Dispose()
             Next
             CloseMainWindow()
+            Rows(db.ConnectionString(), "F665_3_GRAFS_DELETE")
         End Try
         Assert.Contains(line1, offered)
         Assert.Contains(line2, offered)
