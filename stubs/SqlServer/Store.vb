@@ -680,7 +680,8 @@ Public Class SqlStore
 
     ''' <summary>A *_DEF_* or *_SELECT_NEXT_* procedure of one answer column (SPR_VAL_OPR_DEF_SPR_ID, OPLATA_DEF_NPP,
     ''' SPR_CONFIRM_SELECT_NEXT_SPR_ID, ...): the next free number of that column among the rows of its table that match
-    ''' the passed parameters, as its answer and its OUTPUT parameter.</summary>
+    ''' the passed parameters, as its answer, its OUTPUT parameter and its return value (the 4498-У archive forms read
+    ''' it there).</summary>
     Private Function NextNumber(tableName As String, column As String, args As List(Of SqlArg)) As CallResult
         Dim passed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
         For Each a In args
@@ -704,6 +705,7 @@ Public Class SqlStore
         For Each a In args.Where(Function(x) x.IsOutput)
             res.Outputs(a.Name) = CInt(max + 1)
         Next
+        res.Status = CInt(max + 1)
         Return res
     End Function
 

@@ -303,8 +303,8 @@ Public Class Jobs13_BuildTests
     End Sub
 
     ' 13.23 4498-У → Формирование ЭВБК и архивных файлов: for the decade's violation of 173-ФЗ art. 19 on a contract, the
-    ' electronic VBK of the UK is written under its name and listed for the archive; the archive needs ARJ32.EXE, which the
-    ' programme reports missing, registering no archive.
+    ' electronic VBK of the UK is written under its name and listed for the archive, which is named for the period as the
+    ' first of the day; the archive needs ARJ32.EXE, which the programme reports missing, registering no archive.
     <Fact>
     Public Sub ElectronicVbk_WritesTheViolatingUksVbk()
         Dim nPs As String = Nothing, psID As Integer
@@ -315,6 +315,7 @@ Public Class Jobs13_BuildTests
                                "@PR_USER_ADD", "Рекомендовано системой", "@PS_IV_I_ID", 1, "@VIOLATION_NPP", 1, "@PR_TO_REPORT", 1)
         Dim vbk = NewFolder(), archives = NewFolder()
         Dim listed As New List(Of String)
+        Dim archive As String = Nothing
         Dim before = Rows(db.ConnectionString(), "U4498_ARHVBK_SELECT").Rows.Count
         Dim main = MainWindow()
         Dim kept = {Common.gPathToVBK4498U, Common.gPathToARJ4498U_VBK}
@@ -326,9 +327,11 @@ Public Class Jobs13_BuildTests
                     f.cmbYear.SelectedItem = "2025"
                     f.cmbMonth.SelectedIndex = 5
                     f.cmbDecade.SelectedIndex = 0
+                    ' Leaving the period's box names the archive for the period and numbers it.
+                    Run(f, "SetArchiveFileName")
+                    archive = f.tbFileName.Text
                     f.btnMakeVBK.PerformClick()
                     listed.AddRange(f.gridVBK.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("UNK").FormattedValue)))
-                    f.tbNUM_F.Text = "1"
                     f.gridVBK.ChooseAllRows(True)
                     f.btnMakeFile.PerformClick()
                 End Sub)
@@ -346,6 +349,7 @@ Public Class Jobs13_BuildTests
         Dim xml = File.ReadAllText(Path.Combine(vbk, name))
         Assert.Contains("<Pasport>" & nPs & "</Pasport>", xml)
         Assert.Contains(nPs, listed)
+        Assert.Equal("ARHVBK250601_1000_0000_" & Format(Common.gBaseDate, "yyyyMMdd") & "_001.arj", archive)
         Assert.Empty(Directory.GetFiles(archives))
         Assert.Equal(before, Rows(db.ConnectionString(), "U4498_ARHVBK_SELECT").Rows.Count)
     End Sub
@@ -375,7 +379,6 @@ Public Class Jobs13_BuildTests
                     listed.AddRange(f.gridSPD.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("VIOLATION_ID").Value)))
                     f.gridSPD.ChooseAllRows(True)
                     f.btnCreateECopy.PerformClick()
-                    f.tbNUM_F.Text = "1"
                     f.tbDATE_O.Text = f.tbDATE_F.Text
                     f.tbArchFolder.Text = archives
                     f.tbESPDFolder.Text = espd
@@ -428,7 +431,6 @@ Public Class Jobs13_BuildTests
                     f.cmbYear.SelectedItem = "2025"
                     f.cmbMonth.SelectedIndex = 7
                     f.cmbDecade.SelectedIndex = 2
-                    f.tbNUM_F.Text = "1"
                     f.tbDATE_O.Text = f.tbDATE_F.Text
                     f.tbArchFolder.Text = archives
                     f.tbESFolder.Text = messages
