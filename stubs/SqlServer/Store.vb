@@ -284,7 +284,7 @@ Public Class SqlStore
     Private Shared ReadOnly NoArgs As New Dictionary(Of String, Object)
 
     ''' <summary>A column the selecting procedures compute, not stored: the days left to D_END (KOL_DAY, 0 without
-    ''' one), the user's mark PR_SELECT (0, none made), the sum of a PD or payment distributed (SUMK_RASP) and left
+    ''' one), the user's mark PR_SELECT (0, none made) or MARK (False, none ticked), the sum of a PD or payment distributed (SUMK_RASP) and left
     ''' (SUMK_OSTATOK); any other is NULL.</summary>
     Private Function Computed(column As String, r As Dictionary(Of String, Object)) As Object
         Select Case column.ToUpperInvariant()
@@ -297,6 +297,8 @@ Public Class SqlStore
                 Return If(TypeOf d Is Date, CInt((DirectCast(d, Date).Date - Today).TotalDays), 0)
             Case "PR_SELECT"
                 Return 0
+            Case "MARK"
+                Return False
         End Select
         Return Answer(column, Nothing, Nothing, Nothing, NoArgs)
     End Function
@@ -822,21 +824,28 @@ Public Class SqlStore
         Dim result As New Dictionary(Of String, Table)(StringComparer.OrdinalIgnoreCase)
         Dim t As Table = Nothing
         Dim types As String() = Nothing
+        Dim names As String() = Nothing
         For Each line In lines
             If line = "" OrElse line.StartsWith("#") Then Continue For
             If line.StartsWith("[") AndAlso line.EndsWith("]") Then
-                t = New Table()
-                result(line.Substring(1, line.Length - 2)) = t
+                ' A table named again (rows added at the end of the seed) takes more rows, under their own header.
+                If Not result.TryGetValue(line.Substring(1, line.Length - 2), t) Then
+                    t = New Table()
+                    result(line.Substring(1, line.Length - 2)) = t
+                End If
                 types = Nothing
             ElseIf types Is Nothing Then
                 Dim header = line.Split(ControlChars.Tab)
-                t.Columns.AddRange(header.Select(Function(h) h.Split(":"c)(0)))
+                names = header.Select(Function(h) h.Split(":"c)(0)).ToArray()
+                For Each n In names
+                    AddColumn(t, n)
+                Next
                 types = header.Select(Function(h) If(h.Contains(":"), h.Split(":"c)(1), "s")).ToArray()
             Else
                 Dim cells = line.Split(ControlChars.Tab)
                 Dim row As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
                 For c = 0 To Math.Min(cells.Length, types.Length) - 1
-                    row(t.Columns(c)) = FromCell(cells(c), types(c))
+                    row(names(c)) = FromCell(cells(c), types(c))
                 Next
                 t.Rows.Add(row)
             End If
