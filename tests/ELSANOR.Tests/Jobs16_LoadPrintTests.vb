@@ -49,4 +49,45 @@ Public Class Jobs16_LoadPrintTests
             IO.Directory.Delete(folder, True)
         End Try
     End Sub
+    ' 16.19 Stream printing of section I of the chosen UK to a folder, as a Word file: the file is named after the UK's
+    ' number and holds the UK read for the form.
+    <Fact>
+    Public Sub StreamPrintUkSectionI_ExportsTheChosenUkToAWordFile()
+        Dim client = NewClient("Поток ВБК", "7701000019")
+        Dim nPS = "26030001/1000/0000/1/1"
+        Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", client.Item1, "@N_PS", nPS, "@D_PS", New Date(2026, 3, 2),
+               "@PRIZ_138", "2", "@IS_CONTRACT", 1, "@N_KONTR", "К-19", "@D_KONTR", New Date(2026, 2, 20))
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "vbk_" & Guid.NewGuid().ToString("N"))
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmStreamPrintPSandVBK)(
+                    Sub(f)
+                        f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(client.Item2)
+                        f.BtnFilter.PerformClick()
+                        f.btnSelectAll.PerformClick()
+                        f.ChkPrintPS.Checked = True
+                        f.ChkPrintVBK.Checked = False
+                        f.chkVBKxml.Checked = False
+                        f.ChkPrintToPrinter.Checked = False
+                        f.ChkPrintToFile.Checked = True
+                        f.tbPathToFile.Text = folder
+                        f.chkCreateDirectory.Checked = False
+                        f.RadiobtnDOC.Checked = True
+                        f.btnPrint.PerformClick()
+                    End Sub)
+                Run(main, "mnuStreamingPrintVBK_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Выбрано 1 УК ( ПС )"))
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Печать документов успешно выполнена"))
+            End Using
+            Dim file = IO.Path.Combine(folder, "PS_26030001_1000_0000_1_1.doc")
+            Assert.True(IO.File.Exists(file), String.Join(", ", IO.Directory.GetFiles(folder)))
+            Using doc = DocumentFormat.OpenXml.Packaging.WordprocessingDocument.Open(file, False)
+                Assert.Contains(nPS, doc.MainDocumentPart.Document.Body.InnerText)
+            End Using
+        Finally
+            CloseMainWindow()
+            If IO.Directory.Exists(folder) Then IO.Directory.Delete(folder, True)
+        End Try
+    End Sub
 End Class
