@@ -90,4 +90,46 @@ Public Class Jobs16_LoadPrintTests
             If IO.Directory.Exists(folder) Then IO.Directory.Delete(folder, True)
         End Try
     End Sub
+    ' 1.1 Switch bank / branch: the user picks the other branch (2629/0000); the status bar shows it and its saved
+    ' start client becomes current. Switching back leaves the session in the first bank for the other tests.
+    <Fact>
+    Public Sub SwitchBranch_ShowsTheBranchAndItsStartClient()
+        Dim name = "ООО «Клиент филиала " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
+        Dim branchClient As Integer
+        Using con As New SqlClient.SqlConnection(db.ConnectionString())
+            con.Open()
+            Dim cmd As New SqlClient.SqlCommand("RESIDENTS_INSERT", con) With {.CommandType = CommandType.StoredProcedure}
+            cmd.Parameters.AddWithValue("@BANK_ID", 2)
+            cmd.Parameters.AddWithValue("@NAMER", name)
+            cmd.Parameters.AddWithValue("@NAMER_FOR_LIST", name)
+            cmd.Parameters.Add("@RESIDENT_ID", SqlDbType.Int).Direction = ParameterDirection.Output
+            cmd.ExecuteNonQuery()
+            branchClient = CInt(cmd.Parameters("@RESIDENT_ID").Value)
+        End Using
+        BCCAS.Current.Inifile.Write("2_StartKlient", branchClient)
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers() With {.Yes = True}
+                Run(main, "mnuBanks_Click")
+            End Using
+            Assert.Equal(2, BCCAS.Current.Bank.ID)
+            Assert.Equal("Филиал Банка", main.lbBankName.Text)
+            Assert.Equal("2629 / 0000", main.lbRegNum.Text)
+            Assert.Equal(branchClient, MDI.CurrentID.RESIDENT_ID)
+
+            Using answers = New ModalAnswers() With {.Yes = True}
+                Run(main, "mnuBanks_Click")
+            End Using
+            Assert.Equal(1, BCCAS.Current.Bank.ID)
+            Assert.Equal("1000 / 0000", main.lbRegNum.Text)
+        Finally
+            If BCCAS.Current.Bank.ID <> 1 Then
+                Using answers = New ModalAnswers() With {.Yes = True}
+                    BCCAS.Bank.ChangeFilial()
+                End Using
+            End If
+            BCCAS.Current.Inifile.Write("2_StartKlient", 0)
+            CloseMainWindow()
+        End Try
+    End Sub
 End Class
