@@ -100,6 +100,7 @@ Public Class SqlStore
             If name = "DOCUMENTS_CLOSE_OPEN" Then Return CloseOpenDocuments(args)
             If name.EndsWith("_SAVE_VALUE") Then Return SaveValue(name.Substring(0, name.Length - "_SAVE_VALUE".Length), args)
             If name = "PS_SELECT_DOUBLE" Then Return DoubleContracts()
+            If name = "PRINT_VBK_SPD" Then Return DocumentsToPrint(args)
             Dim listed = Raspred(name, args)
             If listed IsNot Nothing Then Return listed
             Dim info As ProcInfo = Nothing
@@ -617,6 +618,45 @@ Public Class SqlStore
             Next
             res.Sets.Add(rs)
         Next
+        Return res
+    End Function
+
+    ''' <summary>PRINT_VBK_SPD: the documents of the bank's registered contracts (of client @RESIDENT_ID when given) to print,
+    ''' per UK its VBK and its section I, per certificate (SPR_ID of the PD rows) its SPD; the file-name kind says contract
+    ''' (type 1-4, 9 in the UK number) or credit. The period bounds passed are not kept columns here and filter nothing.</summary>
+    Private Function DocumentsToPrint(args As List(Of SqlArg)) As CallResult
+        Dim passed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+        For Each a In args.Where(Function(x) Not x.Name.StartsWith("#"))
+            passed(a.Name) = a.Value
+        Next
+        Dim rs As New ResultSet()
+        rs.Columns.AddRange(procs("PRINT_VBK_SPD").Sets(0))
+        Dim clients As Table = Nothing, uk As Table = Nothing, pd As Table = Nothing
+        If Not tables.TryGetValue("RESIDENTS", clients) Then clients = New Table()
+        If Not tables.TryGetValue("PS", uk) Then uk = New Table()
+        If Not tables.TryGetValue("SPR_CONFIRM", pd) Then pd = New Table()
+        Dim add = Sub(kind As String, fileKind As String, r As Dictionary(Of String, Object), sprID As Object)
+                      Dim client = clients.Rows.FirstOrDefault(Function(c) Normal(Cell(c, "RESIDENT_ID")) = Normal(Cell(r, "RESIDENT_ID")))
+                      Dim ukRow = uk.Rows.FirstOrDefault(Function(u) Normal(Cell(u, "PS_ID")) = Normal(Cell(r, "PS_ID")))
+                      Dim values As New Dictionary(Of String, Object) From {
+                          {"REC_TYPE_PRINT", kind}, {"REC_UK", If(ukRow Is Nothing, DBNull.Value, Cell(ukRow, "N_PS"))},
+                          {"REC_NAMER", If(client Is Nothing, DBNull.Value, Cell(client, "NAMER"))}, {"REC_RESIDENT_ID", Cell(r, "RESIDENT_ID")},
+                          {"REC_PS_ID", Cell(r, "PS_ID")}, {"REC_SPR_ID", sprID}, {"REC_TYPE_FILE_NAME", fileKind},
+                          {"REC_TELEX", If(client Is Nothing, DBNull.Value, Cell(client, "TELEX"))}, {"ID", rs.Rows.Count + 1}, {"SPR_GUID", DBNull.Value}}
+                      rs.Rows.Add(rs.Columns.Select(Function(c) If(values.ContainsKey(c), values(c), DBNull.Value)).ToArray())
+                  End Sub
+        For Each r In uk.Rows.Where(Function(x) Matches(x, passed, uk))
+            Dim type = Mid(TdsType.ToText(Cell(r, "N_PS")), 20, 1)
+            Dim contract = type <> "" AndAlso "12349".Contains(type)
+            add("ВБК", If(contract, "VBKC", "VBKK"), r, DBNull.Value)
+            add("Раздел I ВБК", If(contract, "IVBKC", "IVBKK"), r, DBNull.Value)
+        Next
+        Dim certificates = pd.Rows.Where(Function(x) Matches(x, passed, pd) AndAlso Not TypeOf Cell(x, "SPR_ID") Is DBNull)
+        For Each g In certificates.GroupBy(Function(x) Normal(Cell(x, "RESIDENT_ID")) & "|" & Normal(Cell(x, "SPR_ID")))
+            add("СПД", "SPD", g.First(), Cell(g.First(), "SPR_ID"))
+        Next
+        Dim res As New CallResult()
+        res.Sets.Add(rs)
         Return res
     End Function
 

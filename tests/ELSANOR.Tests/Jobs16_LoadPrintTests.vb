@@ -132,4 +132,61 @@ Public Class Jobs16_LoadPrintTests
             CloseMainWindow()
         End Try
     End Sub
+    ' 16.22 Stream printing of VBK and SPD: shown in the Service menu of bank 2629/0000 only; the chosen section I of the
+    ' client's UK is exported to the folder as a PDF named by the default pattern (kind, client's id, UK number, date, time).
+    <Fact>
+    Public Sub StreamPrintVbkSpd_ExportsTheChosenSectionIByTheNamePattern()
+        Dim name = "ООО «ВБК и СПД " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@TELEX", "T22", "@TYPE", "U")
+        Dim nPS = "26030022/1000/0000/1/1"
+        Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", nPS, "@D_PS", New Date(2026, 3, 2),
+               "@PRIZ_138", "2", "@IS_CONTRACT", 1)
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "vbkspd_" & Guid.NewGuid().ToString("N"))
+        Dim main = MainWindow()
+        Try
+            Run(main, "mnuService_DropDownOpened")
+            Assert.False(main.mnuStreamingPrintVBK_SPD.Enabled)
+            Using answers = New ModalAnswers() With {.Yes = True}
+                Assert.True(BCCAS.Bank.ChangeFilial())
+            End Using
+            Run(main, "mnuService_DropDownOpened")
+            Assert.True(main.mnuStreamingPrintVBK_SPD.Enabled)
+            Using answers = New ModalAnswers() With {.Yes = True}
+                Assert.True(BCCAS.Bank.ChangeFilial())
+            End Using
+            Assert.Equal(1, BCCAS.Current.Bank.ID)
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmStreamPrintVBK_SPD)(
+                    Sub(f)
+                        For Each box In {f.tbD_CLOSE_BEG, f.tbD_CLOSE_END, f.tbD_OFORM_PEREVOD_BEG, f.tbD_OFORM_PEREVOD_END, f.tbD_PS_MOD_BEG, f.tbD_PS_MOD_END,
+                                         f.tbD_ACCEPT_SPD_BEG, f.tbD_ACCEPT_SPD_END, f.tbD_ACCEPT_SVO_BEG, f.tbD_ACCEPT_SVO_END, f.tbLAST_EVENT_BEG, f.tbLAST_EVENT_END}
+                            box.Text = ""
+                        Next
+                        f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(name)
+                        f.BtnFilter.PerformClick()
+                        f.gridDOC.ChooseRow(f.gridDOC.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("REC_TYPE").Value) = "Раздел I ВБК").Index, True)
+                        f.ChkPrintUK.Checked = True
+                        f.ChkPrintVBK.Checked = True
+                        f.ChkPrintToPrinter.Checked = False
+                        f.ChkPrintToFile.Checked = True
+                        f.tbPathToFile.Text = folder
+                        f.chkCreateDirectory.Checked = False
+                        f.btnPrint.PerformClick()
+                    End Sub)
+                Run(main, "mnuStreamingPrintVBK_SPD_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Выбрано 1 документ"))
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Потоковая печать документов выполнена"))
+            End Using
+            Dim written = IO.Directory.GetFiles(folder).Select(Function(f) IO.Path.GetFileName(f)).ToList()
+            Assert.True(written.Count = 1 AndAlso written(0).StartsWith("IVBK_UC_T22_26030022_1000_0000_1_1_") AndAlso written(0).EndsWith(".pdf"), String.Join(", ", written))
+        Finally
+            If BCCAS.Current.Bank.ID <> 1 Then
+                Using answers = New ModalAnswers() With {.Yes = True}
+                    BCCAS.Bank.ChangeFilial()
+                End Using
+            End If
+            CloseMainWindow()
+            If IO.Directory.Exists(folder) Then IO.Directory.Delete(folder, True)
+        End Try
+    End Sub
 End Class
