@@ -189,4 +189,43 @@ Public Class Jobs16_LoadPrintTests
             If IO.Directory.Exists(folder) Then IO.Directory.Delete(folder, True)
         End Try
     End Sub
+    ' 16.17 Loading from an АСВКБ XML file: of two client records the one with its name is loaded and marked added (0);
+    ' the one without the required name tag is refused, marked faulty (2) and named in the protocol.
+    <Fact>
+    Public Sub XmlLoad_LoadsTheCompleteClientAndRefusesTheOneWithoutName()
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "xmlload_" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        Dim xml = IO.Path.Combine(folder, "clients.xml")
+        Dim name = "ООО «Из XML " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
+        IO.File.WriteAllText(xml,
+            "<?xml version=""1.0"" encoding=""utf-8""?>" &
+            "<RECORDS ver_app=""ASVKB"" ver=""2.0"">" &
+            "<RESIDENTS><RESIDENTS__NAMER>" & name & "</RESIDENTS__NAMER><RESIDENTS__INN>7701000017</RESIDENTS__INN></RESIDENTS>" &
+            "<RESIDENTS><RESIDENTS__INN>7701000117</RESIDENTS__INN></RESIDENTS>" &
+            "</RECORDS>")
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers()
+                answers.Answer(Of FrmXMLLoad)(
+                    Sub(f)
+                        f.tbNameXmlFile.Text = xml
+                        f.tbPathProtocol.Text = folder
+                        f.ChkRESIDENTS.Checked = True
+                        f.btnLoad.PerformClick()
+                    End Sub)
+                Run(main, "mnuXMLLoad_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Загрузка информации из XML-файла формата АСВКБ завершена"))
+            End Using
+            Assert.Equal(name, CStr(Assert.Single(Rows(db.ConnectionString(), "RESIDENTS_SELECT", "@INN", "7701000017").Rows)("NAMER")))
+            Assert.Empty(Rows(db.ConnectionString(), "RESIDENTS_SELECT", "@INN", "7701000117").Rows)
+            Dim marked As New Xml.XmlDocument()
+            marked.Load(xml)
+            Assert.Equal({"0", "2"}, marked.SelectNodes("RECORDS/RESIDENTS/SYSTEM__PR_ADD_ITEM").Cast(Of Xml.XmlNode).Select(Function(n) n.InnerText).ToArray())
+            Dim protocol = IO.File.ReadAllText(IO.Directory.GetFiles(folder, "*_Load_xml_ASVKB.txt").Single(), Text.Encoding.Default)
+            Assert.Contains("отсутствует обязательный для заполнения тег <RESIDENTS__NAMER> (документ п/п № 2", protocol)
+        Finally
+            CloseMainWindow()
+            IO.Directory.Delete(folder, True)
+        End Try
+    End Sub
 End Class
