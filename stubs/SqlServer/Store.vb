@@ -101,6 +101,9 @@ Public Class SqlStore
             If name.EndsWith("_SAVE_VALUE") Then Return SaveValue(name.Substring(0, name.Length - "_SAVE_VALUE".Length), args)
             If name = "PS_SELECT_DOUBLE" Then Return DoubleContracts()
             If name = "PRINT_VBK_SPD" Then Return DocumentsToPrint(args)
+            If name = "XML_LOAD_RESIDENTS" OrElse name = "XML_LOAD_PS" OrElse name = "XML_LOAD_SPR_CONFIRM" Then FindLoaded(name, args)
+            ' A PD of a customs declaration loaded from an АСВКБ file (XML_LOAD_SPR_CONFIRM_DT) is a new PD row.
+            If name = "XML_LOAD_SPR_CONFIRM_DT" Then name = "SPR_CONFIRM_INSERT"
             Dim listed = Raspred(name, args)
             If listed IsNot Nothing Then Return listed
             Dim info As ProcInfo = Nothing
@@ -620,6 +623,53 @@ Public Class SqlStore
         Next
         Return res
     End Function
+
+    ''' <summary>XML_LOAD_RESIDENTS, XML_LOAD_PS: the checks of a record of an АСВКБ file answer the record already kept
+    ''' that it names, else 0 (a new one): the bank's client of the INN passed (and of the KPP, when passed), the UK of the
+    ''' number passed (the client's, when the client is known) with its number and date; for a PD, the client's PD of that
+    ''' UK with the declaration number passed (its certificate SPR_ID, NPP and PD_ID), else a new certificate number.</summary>
+    Private Sub FindLoaded(name As String, args As List(Of SqlArg))
+        Dim passed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+        For Each a In args
+            passed(a.Name) = a.Value
+        Next
+        Dim given = Function(k As String) passed.ContainsKey(k) AndAlso Not TypeOf passed(k) Is DBNull AndAlso TdsType.ToText(passed(k)).Trim() <> ""
+        Dim answer = Sub(k As String, v As Object)
+                         For Each a In args.Where(Function(x) x.Name.Equals(k, StringComparison.OrdinalIgnoreCase))
+                             a.Value = v
+                         Next
+                     End Sub
+        Dim t As Table = Nothing
+        If name = "XML_LOAD_RESIDENTS" Then
+            If Not given("RESIDENTS__INN") OrElse Not tables.TryGetValue("RESIDENTS", t) Then Return
+            Dim found = t.Rows.FirstOrDefault(Function(r) Normal(Cell(r, "BANK_ID")) = Normal(passed("BANK_ID")) AndAlso
+                                                  Normal(Cell(r, "INN")) = Normal(passed("RESIDENTS__INN")) AndAlso
+                                                  (Not given("RESIDENTS__KPP") OrElse Normal(Cell(r, "KPP")) = Normal(passed("RESIDENTS__KPP"))))
+            If found IsNot Nothing Then answer("RESIDENT_ID_OUT", Cell(found, "RESIDENT_ID"))
+        ElseIf name = "XML_LOAD_SPR_CONFIRM" Then
+            If Not tables.TryGetValue("SPR_CONFIRM", t) Then t = New Table()
+            Dim bank = t.Rows.Where(Function(r) Normal(Cell(r, "BANK_ID")) = Normal(passed("BANK_ID"))).ToList()
+            Dim found = bank.FirstOrDefault(Function(r) given("SPR_CONFIRM__N_GTD") AndAlso Normal(Cell(r, "N_GTD")) = Normal(passed("SPR_CONFIRM__N_GTD")) AndAlso
+                                                Normal(Cell(r, "RESIDENT_ID")) = Normal(passed("RESIDENT_ID")) AndAlso
+                                                (Not given("PS_ID") OrElse Normal(Cell(r, "PS_ID")) = Normal(passed("PS_ID"))))
+            If found IsNot Nothing Then
+                answer("SPR_ID", Cell(found, "SPR_ID")) : answer("NPP", Cell(found, "NPP")) : answer("PD_ID", Cell(found, "PD_ID"))
+            Else
+                Dim last = bank.Select(Function(r) Cell(r, "SPR_ID")).Where(Function(v) Not TypeOf v Is DBNull).Select(Function(v) CInt(Decimal.Parse(Normal(v), CultureInfo.InvariantCulture))).DefaultIfEmpty(0).Max()
+                answer("SPR_ID", last + 1) : answer("NPP", DBNull.Value) : answer("PD_ID", DBNull.Value)
+            End If
+        Else
+            If Not given("PS__N_PS") OrElse Not tables.TryGetValue("PS", t) Then Return
+            Dim found = t.Rows.FirstOrDefault(Function(r) Normal(Cell(r, "BANK_ID")) = Normal(passed("BANK_ID")) AndAlso
+                                                  Normal(Cell(r, "N_PS")) = Normal(passed("PS__N_PS")) AndAlso
+                                                  (Not given("RESIDENT_ID") OrElse Normal(Cell(r, "RESIDENT_ID")) = Normal(passed("RESIDENT_ID"))))
+            If found IsNot Nothing Then
+                answer("PS_ID_OUT", Cell(found, "PS_ID"))
+                answer("N_PS_OUT", Cell(found, "N_PS"))
+                answer("D_PS_OUT", Cell(found, "D_PS"))
+            End If
+        End If
+    End Sub
 
     ''' <summary>PRINT_VBK_SPD: the documents of the bank's registered contracts (of client @RESIDENT_ID when given) to print,
     ''' per UK its VBK and its section I, per certificate (SPR_ID of the PD rows) its SPD; the file-name kind says contract

@@ -1,3 +1,5 @@
+Imports W = DocumentFormat.OpenXml.Wordprocessing
+
 ' Group 16 of notes/jobs.md, the jobs the other Jobs16 files leave: loading from АСВКБ files and stream printing,
 ' through the main window's own menu handlers; and 1.1, the change of branch.
 
@@ -223,6 +225,74 @@ Public Class Jobs16_LoadPrintTests
             Assert.Equal({"0", "2"}, marked.SelectNodes("RECORDS/RESIDENTS/SYSTEM__PR_ADD_ITEM").Cast(Of Xml.XmlNode).Select(Function(n) n.InnerText).ToArray())
             Dim protocol = IO.File.ReadAllText(IO.Directory.GetFiles(folder, "*_Load_xml_ASVKB.txt").Single(), Text.Encoding.Default)
             Assert.Contains("отсутствует обязательный для заполнения тег <RESIDENTS__NAMER> (документ п/п № 2", protocol)
+        Finally
+            CloseMainWindow()
+            IO.Directory.Delete(folder, True)
+        End Try
+    End Sub
+    ''' <summary>An SPD of the АСВКБ Word template (version 4.0): its document variables and the table of PD under bookmark
+    ''' bmTabSPR_CONFIRM (four header rows, then one row per PD in the template's 17 columns).</summary>
+    Private Shared Sub WriteSpdWordFile(file As String, variables As String(,), pd As String())
+        Using doc = DocumentFormat.OpenXml.Packaging.WordprocessingDocument.Create(file, DocumentFormat.OpenXml.WordprocessingDocumentType.Document)
+            Dim main = doc.AddMainDocumentPart()
+            Dim table As New W.Table()
+            For r = 1 To 5
+                Dim row As New W.TableRow()
+                For c = 1 To 17
+                    Dim text = If(r < 5, "Графа " & c, pd(c - 1))
+                    row.AppendChild(New W.TableCell(New W.Paragraph(New W.Run(New W.Text(text)))))
+                Next
+                table.AppendChild(row)
+            Next
+            main.Document = New W.Document(New W.Body(
+                New W.Paragraph(New W.BookmarkStart With {.Id = "1", .Name = "bmTabSPR_CONFIRM"}, New W.Run(New W.Text("Справка о подтверждающих документах"))),
+                table,
+                New W.Paragraph(New W.BookmarkEnd With {.Id = "1"})))
+            Dim vars As New W.DocumentVariables()
+            For i = 0 To variables.GetLength(0) - 1
+                vars.AppendChild(New W.DocumentVariable With {.Name = variables(i, 0), .Val = variables(i, 1)})
+            Next
+            main.AddNewPart(Of DocumentFormat.OpenXml.Packaging.DocumentSettingsPart)().Settings = New W.Settings(vars)
+        End Using
+    End Sub
+
+    ' 16.18 Loading from АСВКБ Word files (shown for bank 3328/0000 only): the SPD file of the folder is read, ticked and
+    ' loaded; its PD arrives under the client and UK the file names.
+    <Fact>
+    Public Sub WordLoad_LoadsTheSpdOfTheFolder()
+        Dim client = NewClient("СПД из Word", "7701000018")
+        Dim nPS = "26030018/1000/0000/1/1"
+        Dim uk = Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", client.Item1, "@N_PS", nPS, "@D_PS", New Date(2026, 3, 2), "@PRIZ_138", "2", "@IS_CONTRACT", 1)
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "wordload_" & Guid.NewGuid().ToString("N"))
+        Dim files = IO.Path.Combine(folder, "files")
+        IO.Directory.CreateDirectory(files)
+        WriteSpdWordFile(IO.Path.Combine(files, "spd.docx"),
+                         {{"SYSTEM__PS", "SPR_CONFIRM"}, {"SYSTEM__VERSION", "4.0"}, {"RESIDENTS__INN", "7701000018"}, {"PS__N_PS", nPS}},
+                         {"1", "10702010/150326/0000118", "15.03.2026", "01_3", "840", "1000,00", "", "", "840", "1000,00", "", "", "1", "", "", "", ""})
+        Dim main = MainWindow()
+        Try
+            Run(main, "mnuLoad_DropDownOpening")
+            Assert.False(main.mnuWordLoad.Available)
+            Using answers = New ModalAnswers()
+                answers.Answer(Of FrmLoadWord)(
+                    Sub(f)
+                        f.tbPathProtocol.Text = folder
+                        f.tbPathToWordFiles.Text = files
+                        f.btnRefrech.PerformClick()
+                        f.ChkSPR_CONFIRM.Checked = True
+                        f.btnShowSPR_CONFIRM.PerformClick()
+                        Dim listed = DirectCast(f.GridDoc.DataSource, DataTable)
+                        listed.Rows(0)("SELECT_FLAG") = True
+                        f.btnLoad.PerformClick()
+                    End Sub)
+                Run(main, "mnuWordLoad_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Загрузка информации из Word-файла формата АСВКБ завершена"))
+            End Using
+            Dim loaded = Rows(db.ConnectionString(), "SPR_CONFIRM_SELECT", "@RESIDENT_ID", client.Item1)
+            Dim pd = Assert.Single(loaded.Rows)
+            Assert.Equal("10702010/150326/0000118", CStr(pd("N_GTD")))
+            Assert.Equal(uk, CInt(pd("PS_ID")))
+            Assert.Equal(1000D, CDec(pd("SUMK")))
         Finally
             CloseMainWindow()
             IO.Directory.Delete(folder, True)
