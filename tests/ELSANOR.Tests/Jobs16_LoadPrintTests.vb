@@ -51,6 +51,7 @@ Public Class Jobs16_LoadPrintTests
             IO.Directory.Delete(folder, True)
         End Try
     End Sub
+
     ' 16.19 Stream printing of section I of the chosen UK to a folder, as a Word file: the file is named after the UK's
     ' number and holds the UK read for the form.
     <Fact>
@@ -92,6 +93,7 @@ Public Class Jobs16_LoadPrintTests
             If IO.Directory.Exists(folder) Then IO.Directory.Delete(folder, True)
         End Try
     End Sub
+
     ' 1.1 Switch bank / branch: the user picks the other branch (2629/0000); the status bar shows it and its saved
     ' start client becomes current. Switching back leaves the session in the first bank for the other tests.
     <Fact>
@@ -134,6 +136,7 @@ Public Class Jobs16_LoadPrintTests
             CloseMainWindow()
         End Try
     End Sub
+
     ' 16.22 Stream printing of VBK and SPD: shown in the Service menu of bank 2629/0000 only; the chosen section I of the
     ' client's UK is exported to the folder as a PDF named by the default pattern (kind, client's id, UK number, date, time).
     <Fact>
@@ -191,6 +194,7 @@ Public Class Jobs16_LoadPrintTests
             If IO.Directory.Exists(folder) Then IO.Directory.Delete(folder, True)
         End Try
     End Sub
+
     ' 16.17 Loading from an АСВКБ XML file: of two client records the one with its name is loaded and marked added (0);
     ' the one without the required name tag is refused, marked faulty (2) and named in the protocol.
     <Fact>
@@ -230,6 +234,7 @@ Public Class Jobs16_LoadPrintTests
             IO.Directory.Delete(folder, True)
         End Try
     End Sub
+
     ''' <summary>An SPD of the АСВКБ Word template (version 4.0): its document variables and the table of PD under bookmark
     ''' bmTabSPR_CONFIRM (four header rows, then one row per PD in the template's 17 columns).</summary>
     Private Shared Sub WriteSpdWordFile(file As String, variables As String(,), pd As String())
