@@ -100,6 +100,10 @@ Public Class SqlStore
             If name = "DOCUMENTS_CLOSE_OPEN" Then Return CloseOpenDocuments(args)
             If name.EndsWith("_SAVE_VALUE") Then Return SaveValue(name.Substring(0, name.Length - "_SAVE_VALUE".Length), args)
             If name = "PS_SELECT_DOUBLE" Then Return DoubleContracts()
+            If name = "PRINT_VBK_SPD" Then Return DocumentsToPrint(args)
+            If name = "XML_LOAD_RESIDENTS" OrElse name = "XML_LOAD_PS" OrElse name = "XML_LOAD_SPR_CONFIRM" Then FindLoaded(name, args)
+            ' A PD of a customs declaration loaded from an АСВКБ file (XML_LOAD_SPR_CONFIRM_DT) is a new PD row.
+            If name = "XML_LOAD_SPR_CONFIRM_DT" Then name = "SPR_CONFIRM_INSERT"
             Dim listed = Raspred(name, args)
             If listed IsNot Nothing Then Return listed
             Dim info As ProcInfo = Nothing
@@ -284,7 +288,7 @@ Public Class SqlStore
     Private Shared ReadOnly NoArgs As New Dictionary(Of String, Object)
 
     ''' <summary>A column the selecting procedures compute, not stored: the days left to D_END (KOL_DAY, 0 without
-    ''' one), the user's mark PR_SELECT (0, none made), the sum of a PD or payment distributed (SUMK_RASP) and left
+    ''' one), the user's mark PR_SELECT (0, none made) or MARK (False, none ticked), the sum of a PD or payment distributed (SUMK_RASP) and left
     ''' (SUMK_OSTATOK); any other is NULL.</summary>
     Private Function Computed(column As String, r As Dictionary(Of String, Object)) As Object
         Select Case column.ToUpperInvariant()
@@ -297,6 +301,8 @@ Public Class SqlStore
                 Return If(TypeOf d Is Date, CInt((DirectCast(d, Date).Date - Today).TotalDays), 0)
             Case "PR_SELECT"
                 Return 0
+            Case "MARK"
+                Return False
         End Select
         Return Answer(column, Nothing, Nothing, Nothing, NoArgs)
     End Function
@@ -618,6 +624,92 @@ Public Class SqlStore
         Return res
     End Function
 
+    ''' <summary>XML_LOAD_RESIDENTS, XML_LOAD_PS: the checks of a record of an АСВКБ file answer the record already kept
+    ''' that it names, else 0 (a new one): the bank's client of the INN passed (and of the KPP, when passed), the UK of the
+    ''' number passed (the client's, when the client is known) with its number and date; for a PD, the client's PD of that
+    ''' UK with the declaration number passed (its certificate SPR_ID, NPP and PD_ID), else a new certificate number.</summary>
+    Private Sub FindLoaded(name As String, args As List(Of SqlArg))
+        Dim passed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+        For Each a In args
+            passed(a.Name) = a.Value
+        Next
+        Dim given = Function(k As String) passed.ContainsKey(k) AndAlso Not TypeOf passed(k) Is DBNull AndAlso TdsType.ToText(passed(k)).Trim() <> ""
+        Dim answer = Sub(k As String, v As Object)
+                         For Each a In args.Where(Function(x) x.Name.Equals(k, StringComparison.OrdinalIgnoreCase))
+                             a.Value = v
+                         Next
+                     End Sub
+        Dim t As Table = Nothing
+        If name = "XML_LOAD_RESIDENTS" Then
+            If Not given("RESIDENTS__INN") OrElse Not tables.TryGetValue("RESIDENTS", t) Then Return
+            Dim found = t.Rows.FirstOrDefault(Function(r) Normal(Cell(r, "BANK_ID")) = Normal(passed("BANK_ID")) AndAlso
+                                                  Normal(Cell(r, "INN")) = Normal(passed("RESIDENTS__INN")) AndAlso
+                                                  (Not given("RESIDENTS__KPP") OrElse Normal(Cell(r, "KPP")) = Normal(passed("RESIDENTS__KPP"))))
+            If found IsNot Nothing Then answer("RESIDENT_ID_OUT", Cell(found, "RESIDENT_ID"))
+        ElseIf name = "XML_LOAD_SPR_CONFIRM" Then
+            If Not tables.TryGetValue("SPR_CONFIRM", t) Then t = New Table()
+            Dim bank = t.Rows.Where(Function(r) Normal(Cell(r, "BANK_ID")) = Normal(passed("BANK_ID"))).ToList()
+            Dim found = bank.FirstOrDefault(Function(r) given("SPR_CONFIRM__N_GTD") AndAlso Normal(Cell(r, "N_GTD")) = Normal(passed("SPR_CONFIRM__N_GTD")) AndAlso
+                                                Normal(Cell(r, "RESIDENT_ID")) = Normal(passed("RESIDENT_ID")) AndAlso
+                                                (Not given("PS_ID") OrElse Normal(Cell(r, "PS_ID")) = Normal(passed("PS_ID"))))
+            If found IsNot Nothing Then
+                answer("SPR_ID", Cell(found, "SPR_ID")) : answer("NPP", Cell(found, "NPP")) : answer("PD_ID", Cell(found, "PD_ID"))
+            Else
+                Dim last = bank.Select(Function(r) Cell(r, "SPR_ID")).Where(Function(v) Not TypeOf v Is DBNull).Select(Function(v) CInt(Decimal.Parse(Normal(v), CultureInfo.InvariantCulture))).DefaultIfEmpty(0).Max()
+                answer("SPR_ID", last + 1) : answer("NPP", DBNull.Value) : answer("PD_ID", DBNull.Value)
+            End If
+        Else
+            If Not given("PS__N_PS") OrElse Not tables.TryGetValue("PS", t) Then Return
+            Dim found = t.Rows.FirstOrDefault(Function(r) Normal(Cell(r, "BANK_ID")) = Normal(passed("BANK_ID")) AndAlso
+                                                  Normal(Cell(r, "N_PS")) = Normal(passed("PS__N_PS")) AndAlso
+                                                  (Not given("RESIDENT_ID") OrElse Normal(Cell(r, "RESIDENT_ID")) = Normal(passed("RESIDENT_ID"))))
+            If found IsNot Nothing Then
+                answer("PS_ID_OUT", Cell(found, "PS_ID"))
+                answer("N_PS_OUT", Cell(found, "N_PS"))
+                answer("D_PS_OUT", Cell(found, "D_PS"))
+            End If
+        End If
+    End Sub
+
+    ''' <summary>PRINT_VBK_SPD: the documents of the bank's registered contracts (of client @RESIDENT_ID when given) to print,
+    ''' per UK its VBK and its section I, per certificate (SPR_ID of the PD rows) its SPD; the file-name kind says contract
+    ''' (type 1-4, 9 in the UK number) or credit. The period bounds passed are not kept columns here and filter nothing.</summary>
+    Private Function DocumentsToPrint(args As List(Of SqlArg)) As CallResult
+        Dim passed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+        For Each a In args.Where(Function(x) Not x.Name.StartsWith("#"))
+            passed(a.Name) = a.Value
+        Next
+        Dim rs As New ResultSet()
+        rs.Columns.AddRange(procs("PRINT_VBK_SPD").Sets(0))
+        Dim clients As Table = Nothing, uk As Table = Nothing, pd As Table = Nothing
+        If Not tables.TryGetValue("RESIDENTS", clients) Then clients = New Table()
+        If Not tables.TryGetValue("PS", uk) Then uk = New Table()
+        If Not tables.TryGetValue("SPR_CONFIRM", pd) Then pd = New Table()
+        Dim add = Sub(kind As String, fileKind As String, r As Dictionary(Of String, Object), sprID As Object)
+                      Dim client = clients.Rows.FirstOrDefault(Function(c) Normal(Cell(c, "RESIDENT_ID")) = Normal(Cell(r, "RESIDENT_ID")))
+                      Dim ukRow = uk.Rows.FirstOrDefault(Function(u) Normal(Cell(u, "PS_ID")) = Normal(Cell(r, "PS_ID")))
+                      Dim values As New Dictionary(Of String, Object) From {
+                          {"REC_TYPE_PRINT", kind}, {"REC_UK", If(ukRow Is Nothing, DBNull.Value, Cell(ukRow, "N_PS"))},
+                          {"REC_NAMER", If(client Is Nothing, DBNull.Value, Cell(client, "NAMER"))}, {"REC_RESIDENT_ID", Cell(r, "RESIDENT_ID")},
+                          {"REC_PS_ID", Cell(r, "PS_ID")}, {"REC_SPR_ID", sprID}, {"REC_TYPE_FILE_NAME", fileKind},
+                          {"REC_TELEX", If(client Is Nothing, DBNull.Value, Cell(client, "TELEX"))}, {"ID", rs.Rows.Count + 1}, {"SPR_GUID", DBNull.Value}}
+                      rs.Rows.Add(rs.Columns.Select(Function(c) If(values.ContainsKey(c), values(c), DBNull.Value)).ToArray())
+                  End Sub
+        For Each r In uk.Rows.Where(Function(x) Matches(x, passed, uk))
+            Dim type = Mid(TdsType.ToText(Cell(r, "N_PS")), 20, 1)
+            Dim contract = type <> "" AndAlso "12349".Contains(type)
+            add("ВБК", If(contract, "VBKC", "VBKK"), r, DBNull.Value)
+            add("Раздел I ВБК", If(contract, "IVBKC", "IVBKK"), r, DBNull.Value)
+        Next
+        Dim certificates = pd.Rows.Where(Function(x) Matches(x, passed, pd) AndAlso Not TypeOf Cell(x, "SPR_ID") Is DBNull)
+        For Each g In certificates.GroupBy(Function(x) Normal(Cell(x, "RESIDENT_ID")) & "|" & Normal(Cell(x, "SPR_ID")))
+            add("СПД", "SPD", g.First(), Cell(g.First(), "SPR_ID"))
+        Next
+        Dim res As New CallResult()
+        res.Sets.Add(rs)
+        Return res
+    End Function
+
     ''' <summary>PS_SELECT_DOUBLE: the registered contracts (no D_CLOSE) whose number another registered contract has too.</summary>
     Private Function DoubleContracts() As CallResult
         Dim t As Table = Nothing
@@ -824,21 +916,28 @@ Public Class SqlStore
         Dim result As New Dictionary(Of String, Table)(StringComparer.OrdinalIgnoreCase)
         Dim t As Table = Nothing
         Dim types As String() = Nothing
+        Dim names As String() = Nothing
         For Each line In lines
             If line = "" OrElse line.StartsWith("#") Then Continue For
             If line.StartsWith("[") AndAlso line.EndsWith("]") Then
-                t = New Table()
-                result(line.Substring(1, line.Length - 2)) = t
+                ' A table named again (rows added at the end of the seed) takes more rows, under their own header.
+                If Not result.TryGetValue(line.Substring(1, line.Length - 2), t) Then
+                    t = New Table()
+                    result(line.Substring(1, line.Length - 2)) = t
+                End If
                 types = Nothing
             ElseIf types Is Nothing Then
                 Dim header = line.Split(ControlChars.Tab)
-                t.Columns.AddRange(header.Select(Function(h) h.Split(":"c)(0)))
+                names = header.Select(Function(h) h.Split(":"c)(0)).ToArray()
+                For Each n In names
+                    AddColumn(t, n)
+                Next
                 types = header.Select(Function(h) If(h.Contains(":"), h.Split(":"c)(1), "s")).ToArray()
             Else
                 Dim cells = line.Split(ControlChars.Tab)
                 Dim row As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
                 For c = 0 To Math.Min(cells.Length, types.Length) - 1
-                    row(t.Columns(c)) = FromCell(cells(c), types(c))
+                    row(names(c)) = FromCell(cells(c), types(c))
                 Next
                 t.Rows.Add(row)
             End If
