@@ -92,6 +92,7 @@ Public Class SqlStore
             Dim res As New CallResult()
             If name = "RESIDENTS_MOVE_REKVIZIT_TO_UK" Then Return MoveRequisitesToUK(args)
             If name = "COUNT_INF" Then Return CountInf(args)
+            If name.StartsWith("PS_UK_CONVERT_") Then Return ConvertAllTo181(name, args)
             ' A line of a text file loaded (RESIDENTS_LOAD_FROM_CSV, LOG_IN_OUT_LOAD_FROM_CSV) is a new row of its table.
             If name.EndsWith("_LOAD_FROM_CSV") Then name = name.Substring(0, name.Length - "_LOAD_FROM_CSV".Length) & "_INSERT"
             If name = "RESIDENTS_MOVE" OrElse name = "PS_MOVE" OrElse name = "DOGOVOR_MOVE" Then Return MoveToClient(args)
@@ -536,6 +537,44 @@ Public Class SqlStore
         rs.Rows.Add(New Object() {0})
         res.Sets.Add(rs)
         res.Outputs("UCOUNT") = count
+        Return res
+    End Function
+
+    ''' <summary>The mass conversion of the bank's deal passports to the form of 181-И. Those it takes are the open ones
+    ''' (no PR_CLOSE, no D_CLOSE) in another form (PRIZ_138 given, not 2): PS_UK_CONVERT_COUNT counts them into
+    ''' @COUNT_FOR_CONVERT, PS_UK_CONVERT_ALL brings them to 181-И (PRIZ_138 = 2) and marks them converted (PR_CONVERT_ALL),
+    ''' PS_UK_CONVERT_LIST lists the marked ones still in 181-И with their client's name, INN and KPP.</summary>
+    Private Function ConvertAllTo181(name As String, args As List(Of SqlArg)) As CallResult
+        Dim bank = Normal(args.First(Function(a) a.Name.Equals("BANK_ID", StringComparison.OrdinalIgnoreCase)).Value)
+        Dim ps As Table = Nothing, residents As Table = Nothing
+        If Not tables.TryGetValue("PS", ps) Then ps = New Table()
+        tables.TryGetValue("RESIDENTS", residents)
+        Dim ofBank = ps.Rows.Where(Function(r) TypeOf Cell(r, "BANK_ID") Is DBNull OrElse Normal(Cell(r, "BANK_ID")) = bank).ToList()
+        Dim open = ofBank.Where(Function(r) TypeOf Cell(r, "PR_CLOSE") Is DBNull AndAlso TypeOf Cell(r, "D_CLOSE") Is DBNull AndAlso
+                                           Not TypeOf Cell(r, "PRIZ_138") Is DBNull AndAlso Normal(Cell(r, "PRIZ_138")) <> "2").ToList()
+        Dim res As New CallResult()
+        Dim rs As New ResultSet()
+        Select Case name
+            Case "PS_UK_CONVERT_COUNT"
+                res.Outputs("COUNT_FOR_CONVERT") = open.Count
+            Case "PS_UK_CONVERT_ALL"
+                For Each r In open
+                    r("PRIZ_138") = "2"
+                    r("PR_CONVERT_ALL") = 1 : AddColumn(ps, "PR_CONVERT_ALL")
+                Next
+                Save()
+            Case "PS_UK_CONVERT_LIST"
+                rs.Columns.AddRange(procs(name).Sets(0))
+                For Each r In ofBank.Where(Function(x) Normal(Cell(x, "PR_CONVERT_ALL")) = "1" AndAlso Normal(Cell(x, "PRIZ_138")) = "2")
+                    Dim client = If(residents Is Nothing, Nothing, residents.Rows.FirstOrDefault(Function(c) Normal(Cell(c, "RESIDENT_ID")) = Normal(Cell(r, "RESIDENT_ID"))))
+                    rs.Rows.Add(rs.Columns.Select(Function(c) If(client IsNot Nothing AndAlso (c = "NAMER" OrElse c = "INN" OrElse c = "KPP"), Cell(client, c), Cell(r, c))).ToArray())
+                Next
+                res.Sets.Add(rs)
+                Return res
+        End Select
+        rs.Columns.Add("RC")
+        rs.Rows.Add(New Object() {0})
+        res.Sets.Add(rs)
         Return res
     End Function
 

@@ -48,17 +48,18 @@ Public Class Jobs16_MoreTests
             CloseMainWindow()
         End Try
     End Sub
-    ''' <summary>A client's export contract with a PD of 300 USD and a payment of 500 USD under it.</summary>
-    Private Function NewContractWithPdAndPayment(prefix As String, ByRef name As String) As Integer()
+    ''' <summary>A client's export contract with a PD of 300 USD and an export advance of 500 USD under it: client, PD,
+    ''' payment, contract.</summary>
+    Friend Function NewContractWithPdAndPayment(prefix As String, ByRef name As String) As Integer()
         Dim client = NewClient(prefix)
         Dim dog = Insert(db.ConnectionString(), "DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", client.Item1, "@DOG_NPP", 1, "@VID_KONTR", "1",
                          "@N_KONTR", "И-" & client.Item1, "@D_KONTR", New Date(2026, 1, 10))
         Dim pd = Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@PD_ID", "@RESIDENT_ID", client.Item1, "@DOG_ID", dog, "@DOG_NPP", 1,
                         "@N_GTD", "10000000/010226/0000001", "@KODD", "01_3", "@D_DOC", New Date(2026, 2, 1), "@VALK", "840", "@SUMK", 300D)
         Dim paid = Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client.Item1, "@DOG_ID", dog,
-                          "@D_REFER", New Date(2026, 1, 20), "@VALK", "840", "@SUMK", 500D)
+                          "@DOG_NPP", 1, "@DIRECTION", "1", "@KODOP", "10100", "@D_REFER", New Date(2026, 1, 20), "@VALK", "840", "@SUMK", 500D)
         name = client.Item2
-        Return {client.Item1, pd, paid}
+        Return {client.Item1, pd, paid, dog}
     End Function
 
     ' 16.24 Distribution of a PD over payments: «Распределить» by hand puts 100 of the client's payment onto the PD;

@@ -1,0 +1,62 @@
+' Group 16 of notes/jobs.md, the jobs Jobs16_MoreTests.vb leaves: distributing a payment over PD, the mass
+' distribution of PD over payments and the mass conversion of PS to the 181-И form, through the main window's own
+' menu handlers.
+Imports System.IO
+
+<Collection("Database")>
+Public Class Jobs16_DistributionTests
+    Private ReadOnly db As DatabaseFixture
+
+    Public Sub New(db As DatabaseFixture)
+        Me.db = db
+    End Sub
+
+    ' 16.1 Mass conversion of PS to the 181-И form (the signed-in user has network number 000): the bank's open PS
+    ' still in the 138-И form are counted, converted after the user's OK and listed in PS_CONVERT.TXT in the protocol
+    ' folder; a closed PS keeps its form. Notepad, which would show the protocol, is not on this machine.
+    <Fact>
+    Public Sub MassConversionToUk_ConvertsTheOpenPsAndListsThemInTheProtocol()
+        Dim name = "ООО «Приведение " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name,
+                            "@INN", "7701234567", "@KPP", "770101001")
+        Dim before = Rows(db.ConnectionString(), "UK_SELECT").Rows.Cast(Of DataRow).
+            Where(Function(r) r.Table.Columns.Contains("PRIZ_138") AndAlso Not IsDBNull(r("PRIZ_138"))).
+            ToDictionary(Function(r) CInt(r("PS_ID")), Function(r) r("PRIZ_138"))
+        Dim open = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", "12120001/1481/0000/1/1",
+                          "@D_PS", New Date(2012, 12, 3), "@PRIZ_138", "1")
+        Dim closed = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", "11050002/1481/0000/1/1",
+                            "@D_PS", New Date(2011, 5, 4), "@PRIZ_138", "1", "@D_CLOSE", New Date(2013, 1, 10))
+        before(open) = "1" : before(closed) = "1"
+        Dim folder = Path.Combine(Path.GetTempPath(), "PS_CONVERT_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Dim protocols = gPathProtokol
+        Dim main = MainWindow()
+        gPathProtokol = folder
+        Try
+            Using answers = New ModalAnswers() With {.Yes = True}
+                Run(main, "mnuPS_to_UK_Convert_Click")
+                Assert.True(answers.Texts.Count = 3, String.Join(" | ", answers.Texts))
+                Assert.Contains("ПС для приведения к форме Инструкции Банка России № 181-И", answers.Texts(0))
+                Assert.Contains("Массовое приведение ПС к форме Инструкции Банка России № 181-И выполнено", answers.Texts(1))
+                Assert.Contains("FileNotFoundException", answers.Texts(2))
+                Assert.Contains("Interaction.Shell", answers.Texts(2))
+            End Using
+            Assert.Equal("2", CStr(Rows(db.ConnectionString(), "UK_SELECT", "@PS_ID", open).Rows(0)("PRIZ_138")))
+            Assert.Equal("1", CStr(Rows(db.ConnectionString(), "UK_SELECT", "@PS_ID", closed).Rows(0)("PRIZ_138")))
+            Dim listed = File.ReadAllLines(Path.Combine(folder, "PS_CONVERT.TXT"), Text.Encoding.Default)
+            Dim line = listed.Single(Function(l) l.Contains("12120001/1481/0000/1/1"))
+            Assert.Contains(name, line)
+            Assert.Contains("7701234567", line)
+            Assert.Contains("03.12.2012", line)
+            Assert.DoesNotContain(listed, Function(l) l.Contains("11050002/1481/0000/1/1"))
+        Finally
+            CloseMainWindow()
+            gPathProtokol = protocols
+            Directory.Delete(folder, True)
+            ' The other tests' PS are given back the form they had.
+            For Each ps In before
+                Rows(db.ConnectionString(), "PS_UK_CONVERT", "@PS_ID", ps.Key, "@PRIZ_138", ps.Value)
+            Next
+        End Try
+    End Sub
+End Class
