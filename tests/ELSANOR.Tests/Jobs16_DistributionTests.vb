@@ -59,4 +59,48 @@ Public Class Jobs16_DistributionTests
             Next
         End Try
     End Sub
+
+    ' 16.23 Distribution of a payment over PD: the client's payment of 500 chosen in «Распределение платежей»,
+    ' «Распределить» automatically onto both its PD (300 and 400) puts 300 onto the first and only the 200 left onto
+    ' the second; the payment is then fully distributed and the PD stand among those it went to.
+    <Fact>
+    Public Sub DistributePayment_AutomaticallyOntoPdUpToThePaymentsRemainder()
+        Dim name As String = Nothing
+        Dim ids = New Jobs16_MoreTests(db).NewContractWithPdAndPayment("Платёж", name)
+        Dim second = Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@PD_ID", "@RESIDENT_ID", ids(0), "@DOG_ID", ids(3), "@DOG_NPP", 1,
+                            "@N_GTD", "10000000/050226/0000002", "@KODD", "01_3", "@D_DOC", New Date(2026, 2, 5), "@VALK", "840", "@SUMK", 400D)
+        Dim main = MainWindow()
+        Try
+            Dim distributed As New Dictionary(Of Integer, Decimal)
+            Dim left As String = Nothing
+            Using answers = New ModalAnswers()
+                answers.Answer(Of FrmRaspOplata)(
+                    Sub(f)
+                        f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(name)
+                        f.gridOplata.CurrentCell = f.gridOplata.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("OPL_ID").Value) = ids(2)).Cells("OPL_ID")
+                        Run(f, "btnRaspPD_Click")
+                    End Sub)
+                answers.Answer(Of FrmRaspOplataSPR_CONFIRM)(
+                    Sub(f)
+                        For Each r In f.gridAutoN.Rows.Cast(Of DataGridViewRow).ToList()
+                            f.gridAutoN.ChooseRow(r.Index, True)
+                        Next
+                        Run(f, "btnAutoRasp_Click")
+                        For Each r In f.gridAuto.Rows.Cast(Of DataGridViewRow)
+                            distributed(CInt(r.Cells("A_PD_ID").Value)) = CDec(r.Cells("A_SUM_RASPR_THIS_OPLATA").Value)
+                        Next
+                        left = f.TxtRasp_SUMK_Ostatok.Text
+                    End Sub)
+                Run(main, "mnuRaspredOplata_Click")
+                Assert.True(answers.Texts.Count = 2, String.Join(" | ", answers.Texts))
+                Assert.Contains("платёж полностью распределён", answers.Texts(0))
+                Assert.Contains("успешно обработано : 2", answers.Texts(1))
+            End Using
+            Assert.Equal(300D, distributed(ids(1)))
+            Assert.Equal(200D, distributed(second))
+            Assert.Equal(0D, CDec(left))
+        Finally
+            CloseMainWindow()
+        End Try
+    End Sub
 End Class
