@@ -103,4 +103,52 @@ Public Class Jobs16_DistributionTests
             CloseMainWindow()
         End Try
     End Sub
+
+    ' 16.25 Mass distribution of PD over payments for one client: each kind checked (export of goods, import of
+    ' services, the others cleared) is distributed by its own procedure, in the form's order, and reported finished;
+    ' the kinds left unchecked are not run. (Which PD go onto which payments is the database's rule, not the program's.)
+    <Fact>
+    Public Sub MassDistribution_RunsEachCheckedKindForTheClient()
+        Dim name As String = Nothing
+        Call New Jobs16_MoreTests(db).NewContractWithPdAndPayment("Массовое", name)
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers()
+                answers.Answer(Of FrmRaspredAll)(
+                    Sub(f)
+                        f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(name)
+                        Run(f, "btnClear_Click")
+                        f.ChkImport_Usl.Checked = True
+                        f.ChkExport_Tov.Checked = True
+                        Run(f, "btnRun_Click")
+                        Assert.True(f.BtnRun.Enabled)
+                    End Sub)
+                Run(main, "mnuRaspredAll_Click")
+                Assert.Equal({"Массовое распределение ПД на Платежи: Распределение ПД на Платежи (Экспорт товаров) завершено. OK",
+                              "Массовое распределение ПД на Платежи: Распределение ПД на Платежи (Импорт услуг) завершено. OK"}, answers.Texts)
+            End Using
+        Finally
+            CloseMainWindow()
+        End Try
+    End Sub
+
+    ' 16.25 With no kind of information checked the mass distribution asks for one and runs nothing.
+    <Fact>
+    Public Sub MassDistribution_WithoutAKindAsksForOne()
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers()
+                answers.Answer(Of FrmRaspredAll)(
+                    Sub(f)
+                        Run(f, "btnClear_Click")
+                        Run(f, "btnRun_Click")
+                    End Sub)
+                Run(main, "mnuRaspredAll_Click")
+                Assert.True(answers.Texts.Count = 1, String.Join(" | ", answers.Texts))
+                Assert.Contains("Выберите тип информации для распределения.", answers.Texts(0))
+            End Using
+        Finally
+            CloseMainWindow()
+        End Try
+    End Sub
 End Class
