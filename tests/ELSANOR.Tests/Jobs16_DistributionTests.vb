@@ -104,6 +104,44 @@ Public Class Jobs16_DistributionTests
         End Try
     End Sub
 
+    ' 16.23 Cancelling part of a payment's distribution by hand: more than the 300 distributed onto the PD is refused;
+    ' 100 is taken off, leaving 200 on the PD and 300 of the payment to distribute.
+    <Fact>
+    Public Sub DistributePayment_CancelsPartOfItsDistributionByHand()
+        Dim name As String = Nothing
+        Dim ids = New Jobs16_MoreTests(db).NewContractWithPdAndPayment("Отмена платежа", name)
+        Rows(db.ConnectionString(), "OPLATA_SPR_CONFIRM_RASPRED", "@RESIDENT_ID", ids(0), "@OPL_ID", ids(2), "@PD_ID", ids(1), "@SUMK", 300D, "@RC", 0)
+        Dim main = MainWindow()
+        Try
+            Dim kept As Decimal, left As String = Nothing
+            Using answers = New ModalAnswers()
+                answers.Answer(Of FrmRaspOplata)(
+                    Sub(f)
+                        f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(name)
+                        f.gridOplata.CurrentCell = f.gridOplata.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("OPL_ID").Value) = ids(2)).Cells("OPL_ID")
+                        Run(f, "btnRaspPD_Click")
+                    End Sub)
+                answers.Answer(Of FrmRaspOplataSPR_CONFIRM)(
+                    Sub(f)
+                        f.TxtSumCancelRasp.Text = "400,00"
+                        Run(f, "btnHandCancel_Click")
+                        f.TxtSumCancelRasp.Text = "100,00"
+                        Run(f, "btnHandCancel_Click")
+                        kept = CDec(f.gridHand.Rows.Cast(Of DataGridViewRow).Single().Cells("H_SUM_RASPR_THIS_OPLATA").Value)
+                        left = f.TxtRasp_SUMK_Ostatok.Text
+                    End Sub)
+                Run(main, "mnuRaspredOplata_Click")
+                Assert.True(answers.Texts.Count = 2, String.Join(" | ", answers.Texts))
+                Assert.Contains("не может быть больше распределённой на данный платёж суммы", answers.Texts(0))
+                Assert.Contains("Отмена распределения выполнена успешно.", answers.Texts(1))
+            End Using
+            Assert.Equal(200D, kept)
+            Assert.Equal(300D, CDec(left))
+        Finally
+            CloseMainWindow()
+        End Try
+    End Sub
+
     ' 16.25 Mass distribution of PD over payments for one client: each kind checked (export of goods, import of
     ' services, the others cleared) is distributed by its own procedure, in the form's order, and reported finished;
     ' the kinds left unchecked are not run. (Which PD go onto which payments is the database's rule, not the program's.)
