@@ -1,0 +1,501 @@
+' Group 13 of notes/jobs.md: the jobs that build files for the Bank of Russia and FTS from lists a database procedure
+' selects (6406-У, 4927-У, 4498-У, 788-П). The procedure's selection is seeded as the test's own rows; the test checks
+' what the program's code does with them: the files it writes, their names and contents, its journal rows. Archives
+' need ARJ32.EXE, a Windows program not shipped: those steps end at the program's own message.
+Imports System.IO
+Imports System.Reflection
+
+<Collection("Database")>
+Public Class Jobs13_BuildTests
+    Private ReadOnly db As DatabaseFixture
+
+    Public Sub New(db As DatabaseFixture)
+        Me.db = db
+    End Sub
+
+    Private Shared Function NewFolder() As String
+        Dim folder = Path.Combine(Path.GetTempPath(), "cb13b_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Return folder
+    End Function
+
+    ''' <summary>A client with one contract (УК) registered with this bank; its number is new.</summary>
+    Private Function ClientWithUk(ByRef nPs As String, ByRef psID As Integer) As Integer
+        Dim name = "ООО «ВБК " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@INN", "7701000013", "@TYPE", "U")
+        nPs = (New Random().Next(10000000, 99999999)).ToString() & "/1000/0000/1/1"
+        psID = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", nPs, "@NAMER", name,
+                      "@D_PS", New Date(2024, 2, 1), "@PRIZ_138", "2", "@IS_CONTRACT", 1)
+        Insert(db.ConnectionString(), "IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", client, "@NAMEP", "Partner GmbH", "@KODS", "276", "@NAMES", "ГЕРМАНИЯ")
+        Insert(db.ConnectionString(), "PS_PEREVOD_INSERT", "@PEREVOD_ID", "@RESIDENT_ID", client, "@PS_ID", psID, "@REGNB", "1000/0000",
+               "@D_OFORM_PEREVOD", New Date(2024, 2, 1))
+        Return client
+    End Function
+
+    ' 13.17 6406-У → ВБК (контракты), строка 13: the UK the list procedure selects for the period gets its VBK written
+    ' under the 6406-У name, found valid in the protocol and logged as sent; without ARJ32.EXE the programme copies the
+    ' files to the chosen folder under the archive's name and says so. (The credit agreements' item takes the same path.)
+    <Fact>
+    Public Sub VbkLine13_WritesTheSelectedUksVbkAndLogsIt()
+        Dim nPs As String = Nothing, psID As Integer
+        Dim client = ClientWithUk(nPs, psID)
+        Dim folder = NewFolder(), protocols = NewFolder()
+        Dim period As Object() = Nothing
+        Dim main = MainWindow()
+        Dim kept = Common.gPathProtokol
+        Common.gPathProtokol = protocols
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmSendCB_s10a)(
+                Sub(f)
+                    ' The procedure's selection for the period shown: this UK, on the bank's books.
+                    period = {CInt(f.cmbYear.Text), f.cmbMonth.SelectedIndex + 1, f.cmbPeriod.SelectedIndex + 1}
+                    Rows(db.ConnectionString(), "VBK_LIST_TO_CB_S8A_INSERT", "@YEAR", period(0), "@MONTH", period(1), "@DEKADE", period(2), "@VBK_TYPE", 0,
+                         "@RESIDENT_ID", client, "@PS_ID", psID, "@N_PS", nPs, "@STATUS", 1)
+                    f.tbFilePath.Text = folder
+                    f.btnReport.PerformClick()
+                End Sub)
+                Run(main, "mnuVBKContract_s10a_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Всего обработано ВБК : 1") AndAlso t.Contains("Архив с ВБК не сформирован из-за ошибки.") AndAlso
+                                    t.Contains("Сформированные файлы ВБК скопированы в каталог"))
+                Assert.Contains(answers.Texts, Function(t) t.Contains("ARJ32.EXE") AndAlso t.Contains("Архивный файл не сформирован."))
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathProtokol = kept
+            Rows(db.ConnectionString(), "VBK_LIST_TO_CB_S8A_DELETE", "@RESIDENT_ID", client, "@PS_ID", psID)
+        End Try
+        Dim name = "VBK" & nPs.Substring(0, 8) & "_1000_0000_1_1_1000_0000.xml"
+        Dim copied = Path.Combine(folder, "VBK10000000_" & Format(Common.gBaseDate, "yyMMdd"))
+        Dim xml = File.ReadAllText(Path.Combine(copied, name))
+        Assert.Contains("file=""" & name & """", xml)
+        Assert.Contains("<Pasport>" & nPs & "</Pasport>", xml)
+        Assert.Contains("<D101>Partner GmbH</D101>", xml)
+        Assert.True(File.Exists(Path.Combine(copied, "re_VBK10000000_" & Format(Common.gBaseDate, "yyMMdd") & ".txt")))
+        Dim protocol = File.ReadAllText(Path.Combine(protocols, "VBK" & Format(Common.gBaseDate, "yyyyMMdd") & ".txt"), Text.Encoding.Default)
+        Assert.Contains(nPs & "   " & name & "  Соответствует", protocol)
+        Dim logged = Rows(db.ConnectionString(), "SEND_LOG_VBK_4212U_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CInt(r("PS_ID")) = psID)
+        Assert.Equal({2, 0, period(0), period(1), period(2)}, {CInt(logged("REPORT_TYPE")), CInt(logged("VBK_TYPE")), CInt(logged("YEAR")), CInt(logged("MONTH")), CInt(logged("DEKADE"))})
+    End Sub
+
+    ' 13.18 6406-У → ВБК (контракты), строка 141: the UK closed in the interval that the list procedure selects is listed;
+    ' its VBK is written, found valid in the protocol and logged with the archive's number of the day; without
+    ' ARJ32.EXE no archive is made. (The credit agreements' item takes the same path.)
+    <Fact>
+    Public Sub VbkLine141_WritesTheClosedUksVbkAndLogsIt()
+        Dim nPs As String = Nothing, psID As Integer
+        Dim client = ClientWithUk(nPs, psID)
+        Dim closed = Common.gBaseDate.Date
+        Rows(db.ConnectionString(), "VBK_LIST_TO_CB_S102_INSERT", "@TYPE_PS", 0, "@RESIDENT_ID", client, "@PS_ID", psID, "@N_PS", nPs,
+             "@D_PS", New Date(2024, 2, 1), "@D_CLOSE", closed, "@O_CLOSE", "6.1.1", "@ARJ_NPP", 3)
+        Dim protocols = NewFolder()
+        Dim listed As New List(Of String)
+        Dim written As String = Nothing
+        Dim main = MainWindow()
+        Dim kept = {Common.gPathProtokol, Common.gPathCentralBank}
+        Common.gPathProtokol = protocols
+        Common.gPathCentralBank = NewFolder()
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmSendCB_s102)(
+                Sub(f)
+                    listed.AddRange(f.gridPS.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("N_PS").FormattedValue)))
+                    f.btnGo.PerformClick()
+                    written = CStr(f.GetType().GetField("gPathVBK", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
+                End Sub)
+                Run(main, "mnuVBKContract_s102_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Всего обработано Ведомостей банковского контроля : 1") AndAlso
+                                    t.Contains("Архив с Ведомостями банковского контроля не сформирован из-за ошибки."))
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathProtokol = kept(0)
+            Common.gPathCentralBank = kept(1)
+            Rows(db.ConnectionString(), "VBK_LIST_TO_CB_S102_DELETE", "@RESIDENT_ID", client, "@PS_ID", psID)
+        End Try
+        Assert.Contains(nPs, listed)
+        Dim name = "VBK" & nPs.Substring(0, 8) & "_1000_0000_1_1_1000_0000.xml"
+        Assert.Contains("<Pasport>" & nPs & "</Pasport>", File.ReadAllText(Path.Combine(written, name)))
+        Dim protocol = File.ReadAllText(Path.Combine(protocols, "ZVBK" & Format(Common.gBaseDate, "yyyyMMdd") & "_03.TXT"), Text.Encoding.Default)
+        Assert.Contains(nPs & "   " & name & "  Соответствует", protocol)
+        Dim logged = Rows(db.ConnectionString(), "SEND_LOG_VBK_4212U_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CInt(r("PS_ID")) = psID)
+        Assert.Equal({1, 0, closed.Year, closed.Month, 3}, {CInt(logged("REPORT_TYPE")), CInt(logged("VBK_TYPE")), CInt(logged("YEAR")), CInt(logged("MONTH")), CInt(logged("ARJ_NPP"))})
+    End Sub
+
+    ' 13.19 4927-У (скрыт) → ВБК (контракты), пункт 14: for the last decade of March 2021 the UK the list procedure selects
+    ' gets its VBK under the 4927-У name, found valid in the protocol and logged as sent (report type 0); without
+    ' ARJ32.EXE no archive is made. (The credit agreements' item takes the same path.)
+    <Fact>
+    Public Sub VbkPoint14_WritesTheSelectedUksVbkAndLogsIt()
+        Dim nPs As String = Nothing, psID As Integer
+        Dim client = ClientWithUk(nPs, psID)
+        Rows(db.ConnectionString(), "VBK_LIST_TO_CB_S8A_INSERT", "@YEAR", 2021, "@MONTH", 3, "@DEKADE", 3, "@VBK_TYPE", 0,
+             "@RESIDENT_ID", client, "@PS_ID", psID, "@N_PS", nPs, "@STATUS", 1)
+        Dim folder = NewFolder(), protocols = NewFolder()
+        Dim main = MainWindow()
+        Dim kept = Common.gPathProtokol
+        Common.gPathProtokol = protocols
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmSendCB_s8A)(
+                Sub(f)
+                    f.cmbYear.SelectedItem = "2021"
+                    f.cmbMonth.SelectedIndex = 2
+                    f.cmbDekade.SelectedIndex = 2
+                    f.tbFilePath.Text = folder
+                    f.btnReport.PerformClick()
+                End Sub)
+                Run(main, "mnuVBKContract_s8A_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Всего обработано Ведомостей банковского контроля : 1") AndAlso
+                                    t.Contains("- без ошибок : 1") AndAlso t.Contains("Архив с Ведомостями банковского контроля не сформирован из-за ошибки."))
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathProtokol = kept
+            Rows(db.ConnectionString(), "VBK_LIST_TO_CB_S8A_DELETE", "@RESIDENT_ID", client, "@PS_ID", psID)
+        End Try
+        Dim name = "VBK" & nPs.Substring(0, 8) & "_1000_0000_1_1_1000_0000.xml"
+        Dim protocol = File.ReadAllText(Path.Combine(protocols, "VBK" & Format(Common.gBaseDate, "yyyyMMdd") & ".txt"), Text.Encoding.Default)
+        Assert.Contains("3 декада март 2021 г.", protocol)
+        Assert.Contains(nPs & "   " & name & "  Соответствует", protocol)
+        Assert.Empty(Directory.GetFiles(folder))
+        Dim logged = Rows(db.ConnectionString(), "SEND_LOG_VBK_4212U_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CInt(r("PS_ID")) = psID)
+        Assert.Equal({0, 0, 2021, 3, 3}, {CInt(logged("REPORT_TYPE")), CInt(logged("VBK_TYPE")), CInt(logged("YEAR")), CInt(logged("MONTH")), CInt(logged("DEKADE"))})
+    End Sub
+
+    ' 13.19 4927-У (скрыт) → Формирование транспортного файла, строка 124: the folder's VBK archives of this bank are listed
+    ' (another bank's not); the heading file names the chosen archive and the report date; packing needs ARJ32.EXE,
+    ' which the programme reports missing.
+    <Fact>
+    Public Sub TransportFile_ListsTheBanksArchivesAndWritesTheHeading()
+        ReadBCCASSET()
+        Dim archives = NewFolder(), target = NewFolder()
+        Dim own = "ZVBK10000000_261210_01.ARJ"
+        File.WriteAllText(Path.Combine(archives, own), "arj")
+        File.WriteAllText(Path.Combine(archives, "ZVBK20000000_261210_01.ARJ"), "arj")
+        Dim listed As New List(Of String)
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmSendCB_ARJ)(
+                Sub(f)
+                    f.tbFilePathWithArc.Text = archives
+                    Run(f, "FillGridArch")
+                    listed.AddRange(f.gridArch.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("FileName").FormattedValue)))
+                    f.tbFilePath.Text = target
+                    f.tbReportDate.Text = "10.12.2026"
+                    f.gridArch.ChooseAllRows(True)
+                    f.btnCreateArch.PerformClick()
+                End Sub)
+                Run(main, "mnuVBKTransportArch_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("ARJ32.EXE") AndAlso t.Contains("Архивный файл не сформирован."))
+            End Using
+        Finally
+            CloseMainWindow()
+        End Try
+        Assert.Equal({own}, listed)
+        Dim heading = XDocument.Load(Path.Combine(archives, "заголовок.xml"))
+        Dim data = heading.Root.Element("Сведения").Element("Данные")
+        Assert.Equal("VBKClose", CStr(heading.Root.Element("Сведения").Attribute("Код")))
+        Assert.Equal("1000", CStr(heading.Root.Element("Сведения").Element("Отправитель").Attribute("РегНомер")))
+        Assert.Equal("2026-12-10", CStr(data.Attribute("ОтчетнаяДата")))
+        Assert.Equal({own}, data.Elements("Файл").Select(Function(x) CStr(x.Attribute("Имя"))))
+    End Sub
+
+    ''' <summary>A payment of a new client with one declaration (ДТ) linked to it: (client, payment, ДТ).</summary>
+    Private Function PaymentWithDt(nd As String) As Integer()
+        Dim name = "ООО «788 " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@INN", "7701000788")
+        Dim payment = Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@D_REFER", Common.gBaseDate.Date, "@SUMP", 1500D, "@VALP", "840")
+        Dim dt = Insert(db.ConnectionString(), "OPLATA_DT_INSERT", "@DT_ID", "@RESIDENT_ID", client, "@OPL_ID", payment, "@ND", nd, "@STATUS_DT", 0)
+        Return {client, payment, dt}
+    End Function
+
+    ' 13.29 788-П → Формирование запросов информации о ДТ: the client's payment with its ДТ that the list procedure selects is
+    ' chosen; its ДТ is marked as queried and the query the database composes is written under its name, declared
+    ' windows-1251; the performer's details are kept for the next time.
+    <Fact>
+    Public Sub DtQuery_MarksTheChosenDtAndWritesTheQuery()
+        Dim nd = "10702010/" & Format(Common.gBaseDate, "ddMMyy") & "/" & New Random().Next(1000000, 9999999)
+        Dim ids = PaymentWithDt(nd)
+        Rows(db.ConnectionString(), "P788_INFO_INSERT", "@SELECT_FLAG", False, "@RESIDENT_ID", ids(0), "@OPL_ID", ids(1), "@DT_ID", ids(2), "@ND", nd, "@STATUS_DT", 0, "@NPP", 1)
+        ' What P788_QUERY_MAKE composes from the marked ДТ for this performer.
+        Dim bank = "Банк " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim fileName = "ZDT" & New Random().Next(100000, 999999) & ".xml"
+        Rows(db.ConnectionString(), "P788_QUERY_INSERT", "@BANK_NAME", bank, "@QUERY_FILENAME", fileName,
+             "@QUERY_XML", "<Запрос><ДТ РегНомер=""" & nd & """/></Запрос>")
+        Dim folder = NewFolder()
+        Dim listed As New List(Of String)
+        Dim main = MainWindow()
+        Dim kept = Common.gPathToZAPROS788P
+        Common.gPathToZAPROS788P = folder
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm788P_ZAPROS)(
+                Sub(f)
+                    Dim residents = CType(f.GetType().GetField("DS_Residents", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), DataSet).Tables(0).Rows.Cast(Of DataRow).ToList()
+                    f.cmbResidents.SelectedIndex = residents.FindIndex(Function(r) CInt(r("RESIDENT_ID")) = ids(0)) + 1
+                    f.btnSelect.PerformClick()
+                    Dim list = CType(f.GetType().GetField("DSXml", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), DataSet).Tables(0)
+                    listed.AddRange(list.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("ND"))))
+                    f.tbNAMEB.Text = bank
+                    f.tbFIO_F.Text = "Иванов" : f.tbFIO_I.Text = "Иван" : f.tbDOL.Text = "Специалист" : f.tbTEL.Text = "100-00-00"
+                    f.btnSelectAll.PerformClick()
+                    f.btnMakeXML.PerformClick()
+                End Sub)
+                Run(main, "mnu788P_Zapros_Make_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Запрос по выбранным из списка ДТ сформирован и записан в каталог:"))
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathToZAPROS788P = kept
+            Rows(db.ConnectionString(), "P788_INFO_DELETE", "@DT_ID", ids(2))
+        End Try
+        Assert.Equal({nd}, listed)
+        Dim query = XDocument.Load(Path.Combine(folder, fileName))
+        Assert.Equal("windows-1251", query.Declaration.Encoding)
+        Assert.Equal(nd, CStr(query.Root.Element("ДТ").Attribute("РегНомер")))
+        Dim marked = Rows(db.ConnectionString(), "OPLATA_DT_SELECT", "@RESIDENT_ID", ids(0), "@OPL_ID", ids(1)).Rows.Cast(Of DataRow).Single()
+        Assert.Equal(1, CInt(marked("STATUS_DT")))
+        Assert.Equal(bank, INIFILES.GetPrivateIni(Common.gAppName, "1_788P_ZAPROS_NAMEB", Common.gBCCASSETFileName))
+    End Sub
+
+    ' 13.33 788-П → ФТС → Формирование электронных сообщений с информацией о зачислении: the client's payment the list
+    ' procedure selects is chosen; its ДТ take the «ЭС сформировано» status and the message the database composes is
+    ' written under its name, declared windows-1251.
+    <Fact>
+    Public Sub CreditingMessage_MarksThePaymentAndWritesTheMessage()
+        Dim nd = "10702010/" & Format(Common.gBaseDate, "ddMMyy") & "/" & New Random().Next(1000000, 9999999)
+        Dim ids = PaymentWithDt(nd)
+        Rows(db.ConnectionString(), "P788_OPLATA_INFO_INSERT", "@SELECT_FLAG", False, "@RESIDENT_ID", ids(0), "@OPL_ID", ids(1), "@NPP", 1,
+             "@D_REFER", Common.gBaseDate.Date, "@VALP", "840", "@SUMP", 1500D)
+        Dim bank = "Банк " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim fileName = "ZES" & New Random().Next(100000, 999999) & ".xml"
+        Rows(db.ConnectionString(), "P788_ES_INSERT", "@BANK_NAME", bank, "@ES_FILENAME", fileName,
+             "@ES_XML", "<ЭС><Зачисление Сумма=""1500.00""/></ЭС>")
+        Dim folder = NewFolder()
+        Dim listed As New List(Of Integer)
+        Dim main = MainWindow()
+        Dim kept = Common.gPathToES788P
+        Common.gPathToES788P = folder
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm788P_ES)(
+                Sub(f)
+                    Dim residents = CType(f.GetType().GetField("DS_Residents", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), DataSet).Tables(0).Rows.Cast(Of DataRow).ToList()
+                    f.cmbResidents.SelectedIndex = residents.FindIndex(Function(r) CInt(r("RESIDENT_ID")) = ids(0)) + 1
+                    f.btnSelect.PerformClick()
+                    Dim list = CType(f.GetType().GetField("DSXml", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), DataSet).Tables(0)
+                    listed.AddRange(list.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("OPL_ID"))))
+                    f.tbNAMEB.Text = bank
+                    f.tbFIO_F.Text = "Иванов" : f.tbFIO_I.Text = "Иван" : f.tbDOL.Text = "Специалист" : f.tbTEL.Text = "100-00-00"
+                    f.btnSelectAll.PerformClick()
+                    f.btnMakeXML.PerformClick()
+                End Sub)
+                Run(main, "mnu788P_ES_Make_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("ЭС по выбранным из списка зачислениям сформирован и записан в каталог:"))
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathToES788P = kept
+            Rows(db.ConnectionString(), "P788_OPLATA_INFO_DELETE", "@OPL_ID", ids(1))
+        End Try
+        Assert.Equal({ids(1)}, listed)
+        Dim message = XDocument.Load(Path.Combine(folder, fileName))
+        Assert.Equal("windows-1251", message.Declaration.Encoding)
+        Assert.Equal("1500.00", CStr(message.Root.Element("Зачисление").Attribute("Сумма")))
+        Dim marked = Rows(db.ConnectionString(), "OPLATA_DT_SELECT", "@RESIDENT_ID", ids(0), "@OPL_ID", ids(1)).Rows.Cast(Of DataRow).Single()
+        Assert.Equal(7, CInt(marked("STATUS_DT")))
+    End Sub
+
+    ' 13.23 4498-У → Формирование ЭВБК и архивных файлов: for the decade's violation of 173-ФЗ art. 19 on a contract, the
+    ' electronic VBK of the UK is written under its name and listed for the archive, which is named for the period as the
+    ' first of the day; the archive needs ARJ32.EXE, which the programme reports missing, registering no archive.
+    <Fact>
+    Public Sub ElectronicVbk_WritesTheViolatingUksVbk()
+        Dim nPs As String = Nothing, psID As Integer
+        Dim client = ClientWithUk(nPs, psID)
+        Dim violation = Insert(db.ConnectionString(), "VIOLATIONS_INSERT", "@VIOLATION_ID", "@YEAR", "2025", "@MONTH", "06", "@DECADE", 1,
+                               "@RESIDENT_ID", client, "@PS_ID", psID, "@SPR_PS_ID", psID, "@N_PS", nPs, "@DATE_VIOLATION", New Date(2025, 6, 5),
+                               "@KOD_VAL", "840", "@SUM_VIOLATION", 1000D, "@N_ACCEPT_AKT", "173-ФЗ", "@N_PUNKT", "статья 19, часть 1, пункт 1",
+                               "@PR_USER_ADD", "Рекомендовано системой", "@PS_IV_I_ID", 1, "@VIOLATION_NPP", 1, "@PR_TO_REPORT", 1)
+        Dim vbk = NewFolder(), archives = NewFolder()
+        Dim listed As New List(Of String)
+        Dim archive As String = Nothing
+        Dim before = Rows(db.ConnectionString(), "U4498_ARHVBK_SELECT").Rows.Count
+        Dim main = MainWindow()
+        Dim kept = {Common.gPathToVBK4498U, Common.gPathToARJ4498U_VBK}
+        Common.gPathToVBK4498U = vbk
+        Common.gPathToARJ4498U_VBK = archives
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm4498U_EVBK)(
+                Sub(f)
+                    f.cmbYear.SelectedItem = "2025"
+                    f.cmbMonth.SelectedIndex = 5
+                    f.cmbDecade.SelectedIndex = 0
+                    ' Leaving the period's box names the archive for the period and numbers it.
+                    Run(f, "SetArchiveFileName")
+                    archive = f.tbFileName.Text
+                    f.btnMakeVBK.PerformClick()
+                    listed.AddRange(f.gridVBK.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("UNK").FormattedValue)))
+                    f.gridVBK.ChooseAllRows(True)
+                    f.btnMakeFile.PerformClick()
+                End Sub)
+                Run(main, "mnu4498U_MakeVBK_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("- обработано c ошибками    :   0"))
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Не найден файл") AndAlso t.Contains("ARJ32.EXE"))
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathToVBK4498U = kept(0)
+            Common.gPathToARJ4498U_VBK = kept(1)
+            Rows(db.ConnectionString(), "VIOLATIONS_DELETE", "@VIOLATION_ID", violation)
+        End Try
+        Dim name = "VBK" & nPs.Substring(0, 8) & "_1000_0000_1_1_1000_0000.xml"
+        Dim xml = File.ReadAllText(Path.Combine(vbk, name))
+        Assert.Contains("<Pasport>" & nPs & "</Pasport>", xml)
+        Assert.Contains(nPs, listed)
+        Assert.Equal("ARHVBK250601_1000_0000_" & Format(Common.gBaseDate, "yyyyMMdd") & "_001.arj", archive)
+        Assert.Empty(Directory.GetFiles(archives))
+        Assert.Equal(before, Rows(db.ConnectionString(), "U4498_ARHVBK_SELECT").Rows.Count)
+    End Sub
+
+    ' 13.24 4498-У → Формирование ЭСПД и архивных файлов: the decade's violation with its certificate (СПД) is listed; its
+    ' electronic copy is made from the certificate's print, kept and matched to the violation; the ЭСПД is written under
+    ' its name into the day's folder; the archive needs ARJ32.EXE, which the programme reports missing.
+    <Fact>
+    Public Sub Espd_MakesTheCopyAndWritesTheEspd()
+        Dim nPs As String = Nothing, psID As Integer
+        Dim client = ClientWithUk(nPs, psID)
+        Dim violation = Insert(db.ConnectionString(), "VIOLATIONS_INSERT", "@VIOLATION_ID", "@YEAR", "2025", "@MONTH", "07", "@DECADE", 1,
+                               "@RESIDENT_ID", client, "@PS_ID", psID, "@N_PS", nPs, "@PD_ID", 1, "@SPR_ID", 1, "@NPP", 1,
+                               "@D_PRED", New Date(2025, 7, 3), "@D_DOC", New Date(2025, 6, 30), "@VIOLATION_NPP", 1, "@N_ACCEPT_AKT", "173-ФЗ")
+        Dim espd = NewFolder(), archives = NewFolder()
+        Dim listed As New List(Of Integer)
+        Dim main = MainWindow()
+        Dim kept = Common.gPathTemp
+        Common.gPathTemp = NewFolder()
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm4498U_ESPD)(
+                Sub(f)
+                    f.cmbYear.SelectedItem = "2025"
+                    f.cmbMonth.SelectedIndex = 6
+                    f.cmbDecade.SelectedIndex = 0
+                    Run(f, "FillgridSPD")
+                    listed.AddRange(f.gridSPD.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("VIOLATION_ID").Value)))
+                    f.gridSPD.ChooseAllRows(True)
+                    f.btnCreateECopy.PerformClick()
+                    f.tbDATE_O.Text = f.tbDATE_F.Text
+                    f.tbArchFolder.Text = archives
+                    f.tbESPDFolder.Text = espd
+                    f.gridSPD.ChooseAllRows(True)
+                    f.btnCreateArchive.PerformClick()
+                End Sub)
+                answers.Yes = True
+                Run(main, "mnu4498U_MakeESPD_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Формирование электронных копий и сопоставление с ними документов выполнено."))
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Не найден файл") AndAlso t.Contains("ARJ32.EXE"))
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathTemp = kept
+        End Try
+        Assert.Equal({violation}, listed)
+        Dim matched = Rows(db.ConnectionString(), "VIOLATIONS_SELECT", "@RESIDENT_ID", client).Rows.Cast(Of DataRow).Single()
+        Dim copy = Rows(db.ConnectionString(), "GRAFIC_FILES_SELECT_BY_ID", "@RESIDENT_ID", client, "@FILES_ID", CInt(matched("GF_FILES_ID"))).Rows(0)
+        Rows(db.ConnectionString(), "VIOLATIONS_DELETE", "@VIOLATION_ID", violation)
+        Assert.Equal("SPR_CONFIRM", CStr(copy("TYPE_DOC")))
+        Dim name = "SPD" & nPs.Replace("/", "_") & "_1000_0000_20250703.PDF"
+        Dim written = Path.Combine(espd, Format(Date.Now, "dd.MM.yyyy"), name)
+        Assert.Equal(CType(copy("PIC"), Byte()).Take(CInt(New FileInfo(written).Length)).ToArray(), File.ReadAllBytes(written))
+        Assert.StartsWith("%PDF", Text.Encoding.ASCII.GetString(File.ReadAllBytes(written), 0, 4))
+        Assert.Empty(Directory.GetFiles(archives))
+    End Sub
+
+    ' 13.25 4498-У → Формирование ЭС и архивных файлов: the message about the decade's violations that the database composes
+    ' and registers with its archive is written under its name into the day's folder, declared utf-8; the archive needs
+    ' ARJ32.EXE, which the programme reports missing, and it takes the archive it registered off the journal.
+    <Fact>
+    Public Sub ViolationsMessage_WritesTheMessageAndDropsTheUnmadeArchive()
+        ReadBCCASSET()
+        Dim messages = NewFolder(), archives = NewFolder(), protocols = NewFolder()
+        Dim bank = "Банк " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim day = Common.gBaseDate.Date
+        Dim osName = "OS" & New Random().Next(100000, 999999) & ".xml"
+        ' What U4498_ARHOS_MAKE_ARH_AND_ONE_OS registers and composes for the last decade of August 2025 and this performer.
+        Dim arjID = Insert(db.ConnectionString(), "U4498_ARHOS_INSERT", "@ARJ_ID", "@YEAR", "2025", "@MONTH", "08", "@DECADE", 3,
+                           "@DATE_F", day, "@DATE_O", day, "@ARJ_FILEPATH", archives, "@OS_PATH", messages & "\" & Format(Date.Now, "dd.MM.yyyy"),
+                           "@BANK_NAME", bank, "@DOLGNOST", "Специалист", "@FIO_F", "Иванов", "@FIO_I", "Иван", "@FIO_O", "", "@TELEFON", "100-00-00", "@EMAIL", "",
+                           "@NUM_ARJ", 1, "@ARJ_FILENAME", "AO1000_0000_20250831_001.ARJ", "@OS_FILENAME", osName,
+                           "@OS_XML", "<ЭС><Нарушение КодВал=""840""/></ЭС>")
+        Dim main = MainWindow()
+        Dim kept = Common.gPathProtokol
+        Common.gPathProtokol = protocols
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm4498U_ES)(
+                Sub(f)
+                    f.cmbYear.SelectedItem = "2025"
+                    f.cmbMonth.SelectedIndex = 7
+                    f.cmbDecade.SelectedIndex = 2
+                    f.tbDATE_O.Text = f.tbDATE_F.Text
+                    f.tbArchFolder.Text = archives
+                    f.tbESFolder.Text = messages
+                    f.tbNAMEB.Text = bank
+                    f.tbFIO_F.Text = "Иванов" : f.tbFIO_I.Text = "Иван" : f.tbFIO_O.Text = "" : f.tbDOL.Text = "Специалист"
+                    f.tbTEL.Text = "100-00-00" : f.tbEMAIL.Text = ""
+                    f.btnCreateArchive.PerformClick()
+                End Sub)
+                Run(main, "Mnu4498U_MakeES_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("ARJ32.EXE") AndAlso t.Contains("Архивный файл не сформирован."))
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathProtokol = kept
+        End Try
+        Dim message = XDocument.Load(Path.Combine(messages, Format(Date.Now, "dd.MM.yyyy"), osName))
+        Assert.Equal("utf-8", message.Declaration.Encoding)
+        Assert.Equal("840", CStr(message.Root.Element("Нарушение").Attribute("КодВал")))
+        Assert.Empty(Directory.GetFiles(archives))
+        Assert.DoesNotContain(Rows(db.ConnectionString(), "U4498_ARHOS_SELECT").Rows.Cast(Of DataRow), Function(r) CInt(r("ARJ_ID")) = arjID)
+    End Sub
+
+    ' 11.2 Форма 0409665 → «Подробности расчёта»: the lines of the report the database lists are offered; for a line of
+    ' section 1 chosen, one window with the section 1 details of the chosen month opens (none for section 2).
+    <Fact>
+    Public Sub F665Details_ShowsTheChosenSectionForTheMonth()
+        ' The lines of 0409665 as F665_3_GRAFS_SELECT lists them for all contracts (type 0).
+        Dim line1 = "1010 " & Guid.NewGuid().ToString("N").Substring(0, 6), line2 = "2010 " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Rows(db.ConnectionString(), "F665_3_GRAFS_INSERT", "@TYPE", "0", "@GRAFA", "1010", "@GRAFA_ALL", line1)
+        Rows(db.ConnectionString(), "F665_3_GRAFS_INSERT", "@TYPE", "0", "@GRAFA", "2010", "@GRAFA_ALL", line2)
+        Dim offered As New List(Of String), titles As New List(Of String)
+        Dim shown As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
+        Dim viewerOf = Function() CType(GetType(FrmReportViewer).GetField("Viewer", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), CrystalDecisions.Windows.Forms.CrystalReportViewer)
+        Dim text As String = Nothing
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers().
+                Answer(Of Frm665DetailsCalc)(
+                    Sub(f)
+                        f.cmbYear.SelectedItem = "2025"
+                        f.cmbMonth.SelectedIndex = 4
+                        offered.AddRange(f.ChkListGrafs.Items.Cast(Of Object).Select(Function(x) x.ToString()))
+                        f.ChkListGrafs.SetItemChecked(offered.IndexOf(line1), True)
+                        f.btnRun.PerformClick()
+                        titles.AddRange(Application.OpenForms.OfType(Of FrmReportViewer)().Select(Function(v) v.Text).Where(Function(t) t.StartsWith("Подробности расчёта")))
+                        shown = CType(viewerOf().ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
+                        text = viewerOf().Controls(0).Text
+                    End Sub).
+                Answer(Of Frm665_2018)(Sub(f) f.btnDetails.PerformClick())
+                answers.Yes = True
+                Run(main, "mnuF665_Click")
+            End Using
+        Finally
+            For Each f In Application.OpenForms.OfType(Of FrmReportViewer)().ToList()
+                f.Dispose()
+            Next
+            CloseMainWindow()
+            Rows(db.ConnectionString(), "F665_3_GRAFS_DELETE")
+        End Try
+        Assert.Contains(line1, offered)
+        Assert.Contains(line2, offered)
+        Assert.Equal({"Подробности расчёта раздела 1 отчёта по форме 0409665"}, titles)
+        Assert.IsType(Of F665_3_DETAILS_1)(shown)
+        Assert.Contains("MONTH = 05", text)
+        Assert.Contains("YEAR = 2025", text)
+    End Sub
+
+End Class
