@@ -62,7 +62,7 @@ Public Class Jobs06_UkMoreTests
     <Fact>
     Public Sub EditRegisteredCreditAgreement_WithoutTheCountryOfTab9_SavesTheCardsChange() ' 6.4
         Using jobs As New DocumentJobs(db)
-            Dim a = Registered(jobs, "24020001/1481/0000/3/1", isContract:=0)
+            Dim a = Registered(jobs, "24020001/1481/0000/5/1", isContract:=0)
 
             EditingTheNote(Of FrmUK_Credit)(jobs)
 
@@ -111,7 +111,38 @@ Public Class Jobs06_UkMoreTests
 
             Assert.Equal("Информация о постановке на учёт контракта добавлена в базу данных.", jobs.Messages.Last())
             Dim uk = jobs.Rows("UK_SELECT", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single()
-            Assert.Equal(Common.gBaseDate.ToString("yyMM") & "0001/1000/0000/1/1", CStr(uk("N_PS")))
+            Assert.Matches("^" & Common.gBaseDate.ToString("yyMM") & "[0-9]{4}/1000/0000/1/1$", CStr(uk("N_PS")))
+            Assert.Equal(dog, CInt(uk("DOG_ID")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RegisterCreditAgreement_SavesTheNewUKWithItsGeneratedNumber() ' 6.3
+        Using jobs As New DocumentJobs(db)
+            jobs.Rows("RESIDENTS_UPDATE", "@RESIDENT_ID", jobs.ResidentID, "@TYPE", "U", "@DGR", New Date(2010, 1, 15), "@OGRN", "1027700000001", "@INN", "7700000001", "@KPP", "770001001")
+            Dim partner = jobs.Insert("IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", jobs.ResidentID, "@NAMEP", "Kreditgeber AG", "@KODS", "276", "@TYPE", "1", "@NAME_TYPE", "Юридическое лицо")
+            Dim dog = jobs.Insert("DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", jobs.ResidentID, "@DOG_NPP", 1, "@LAST_DOG_NPP", 1, "@IS_CONTRACT", 0,
+                                  "@VID_KONTR", "5", "@PARTNER_ID", partner, "@N_KONTR", "КД-1", "@D_KONTR", New Date(2024, 1, 10), "@KVALK", "840",
+                                  "@SUMK", 5000D, "@NAMEV", "Доллар США", "@D_END", New Date(2026, 12, 31), "@F2_R3_G10___F2_R3_1_G9", "1")
+            Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+
+            jobs.Driving(Of FrmUK_Credit)(Sub() frm.Add(False),
+                Sub(card) OnCard(card, Sub()
+                                           Dim code = CType(Field(card, "cmbContractCode"), ComboBox)
+                                           code.SelectedIndex = code.FindString("5")
+                                           Dim resident = CType(Field(card, "cmbPR_RES"), ComboBox)
+                                           resident.SelectedIndex = resident.FindString("1")
+                                           Dim way = CType(Field(card, "cmbTYPE_DOC_PRED"), ComboBox)
+                                           way.SelectedIndex = way.FindString("2")
+                                           Field(card, "tbDATE_DOC_PRED").Text = Common.gBaseDate.ToString("dd.MM.yyyy")
+                                           WhenOpen(Of FrmDogovorSelection)(Sub(f) DocumentJobs.Handler(f, "btnSelect_Click", f, EventArgs.Empty))
+                                           DocumentJobs.Handler(card, "btnDogovorSelect_Click", card, EventArgs.Empty)
+                                           DocumentJobs.Handler(card, "btnSave_Click", card, EventArgs.Empty)
+                                       End Sub), DialogResult.Yes)
+
+            Assert.Equal("Информация о постановке на учёт кредитного договора добавлена в базу данных.", jobs.Messages.Last())
+            Dim uk = jobs.Rows("UK_SELECT", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single()
+            Assert.Matches("^" & Common.gBaseDate.ToString("yyMM") & "[0-9]{4}/1000/0000/5/1$", CStr(uk("N_PS")))
             Assert.Equal(dog, CInt(uk("DOG_ID")))
         End Using
     End Sub
