@@ -8,11 +8,11 @@ Public Class Jobs06_UkMoreTests
         Me.db = db
     End Sub
 
-    ''' <summary>The client typed a legal entity, as the client card saves it; a registered contract of it (PRIZ_138 "2" the 181-И form).</summary>
-    Private Shared Function Registered(jobs As DocumentJobs, nPS As String, Optional isContract As Integer = 1) As Integer
+    ''' <summary>The client typed a legal entity, as the client card saves it; a registered contract of it (PRIZ_138 "2" the 181-И form, "" a passport of 117-И).</summary>
+    Private Shared Function Registered(jobs As DocumentJobs, nPS As String, Optional isContract As Integer = 1, Optional priz138 As String = "2") As Integer
         jobs.Rows("RESIDENTS_UPDATE", "@RESIDENT_ID", jobs.ResidentID, "@TYPE", "U", "@DGR", New Date(2010, 1, 15))
         Return jobs.Insert("UK_INSERT", "@PS_ID", "@RESIDENT_ID", jobs.ResidentID, "@N_PS", nPS, "@D_PS", New Date(2024, 2, 1),
-                           "@PRIZ_138", "2", "@IS_CONTRACT", isContract, "@NAMEB_OFORM", "АО «Банк»", "@NAMER", "ООО «Документы»", "@OGRN", "1027700000001", "@INN", "7700000001", "@KPP", "770001001", "@DOG_ID", 1, "@DOG_NPP", 1, "@DGR", New Date(2010, 1, 15), "@F2_R3_G10___F2_R3_1_G9", "1")
+                           "@PRIZ_138", priz138, "@IS_CONTRACT", isContract, "@NAMEB_OFORM", "АО «Банк»", "@NAMER", "ООО «Документы»", "@OGRN", "1027700000001", "@INN", "7700000001", "@KPP", "770001001", "@DOG_ID", 1, "@DOG_NPP", 1, "@DGR", New Date(2010, 1, 15), "@F2_R3_G10___F2_R3_1_G9", "1")
     End Function
 
     Private Shared Function Field(frm As Form, name As String) As Control
@@ -144,6 +144,40 @@ Public Class Jobs06_UkMoreTests
             Dim uk = jobs.Rows("UK_SELECT", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single()
             Assert.Matches("^" & Common.gBaseDate.ToString("yyMM") & "[0-9]{4}/1000/0000/5/1$", CStr(uk("N_PS")))
             Assert.Equal(dog, CInt(uk("DOG_ID")))
+        End Using
+    End Sub
+
+    ''' <summary>The passport has one re-registration already: Mono's DataGrid of the list fails to take the focus while empty.</summary>
+    <Fact>
+    Public Sub ReRegisterDealPassport_AddsTheNextReRegistration() ' 6.5 (a passport of 117-И with one re-registration)
+        Using jobs As New DocumentJobs(db)
+            Dim a = Registered(jobs, "06120001/1000/0000/1/0", priz138:="")
+            Dim dog = jobs.Insert("DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", jobs.ResidentID, "@DOG_NPP", 1, "@LAST_DOG_NPP", 1, "@IS_CONTRACT", 1,
+                                  "@VID_KONTR", "1", "@N_KONTR", "К-1", "@D_KONTR", New Date(2006, 11, 10), "@KVALK", "840", "@SUMK", 1000D, "@D_END", New Date(2026, 12, 31))
+            jobs.Rows("UK_UPDATE", "@PS_ID", a, "@DOG_ID", dog, "@D_PS", New Date(2006, 12, 1))
+            jobs.Insert("RAZRESH_INSERT", "@RAZR_ID", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a, "@VALK", "840", "@SUM_RAZR", 1000D)
+            jobs.Insert("PS_MOD_INSERT", "@MOD_ID", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a, "@N_PS_MOD", "1", "@D_PS_MOD", New Date(2007, 3, 1))
+            Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+
+            jobs.Driving(Of FrmPS_Contract)(Sub() frm.Edit(),
+                Sub(card) OnCard(card, Sub()
+                                           WhenOpen(Of FrmPS_MOD)(
+                                               Sub(list)
+                                                   WhenOpen(Of FrmPS_MODD)(
+                                                       Sub(detail)
+                                                           Field(detail, "tbN_DOC_PEREOF").Text = "ДС-1"
+                                                           DocumentJobs.Handler(detail, "BtnAdd_Click", detail, EventArgs.Empty)
+                                                           detail.Close()
+                                                       End Sub)
+                                                   DocumentJobs.Handler(list, "BtnAdd_Click", list, EventArgs.Empty)
+                                                   list.Close()
+                                               End Sub)
+                                           DocumentJobs.Handler(card, "BtnPS_MOD_Click", card, EventArgs.Empty)
+                                       End Sub))
+
+            Assert.Equal("Информация добавлена.", jobs.Messages.Last())
+            Dim added = jobs.Rows("PS_MOD_SELECT", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a).Rows.Cast(Of DataRow).Single(Function(r) CStr(r("N_PS_MOD")).Trim() = "2")
+            Assert.Equal("ДС-1", CStr(added("N_DOC_PEREOF")))
         End Using
     End Sub
 
