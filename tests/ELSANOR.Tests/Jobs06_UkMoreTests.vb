@@ -181,4 +181,46 @@ Public Class Jobs06_UkMoreTests
         End Using
     End Sub
 
+    ''' <summary>A combo of a card set to its item that starts with the text, as the user picks it.</summary>
+    Private Shared Sub Pick(frm As Form, name As String, text As String)
+        Dim box = CType(Field(frm, name), ComboBox)
+        box.SelectedIndex = box.FindString(text)
+    End Sub
+
+    <Fact>
+    Public Sub PaymentFromATransferredVBK_IsAddedToSectionII() ' 6.6
+        Using jobs As New DocumentJobs(db)
+            Dim a = Registered(jobs, "24020001/1481/0000/1/1")
+            Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+
+            jobs.Driving(Of FrmUK_Contract)(Sub() frm.Edit(),
+                Sub(card) OnCard(card, Sub()
+                                           CType(Field(card, "cmbVBKSection"), ComboBox).SelectedValue = "R2"
+                                           CType(Field(card, "tabs"), TabControl).SelectedTab = CType(Field(card, "tabOplataInfo"), TabPage)
+                                           WhenOpen(Of FrmOplata_VBKD)(
+                                               Sub(payment)
+                                                   Pick(payment, "cmbDIRECTION", "1")
+                                                   Pick(payment, "cmbKODOP", "11100")
+                                                   Pick(payment, "cmbVALP", "840")
+                                                   Field(payment, "tbSUMP").Text = "100,00"
+                                                   Pick(payment, "cmbVALK", "840")
+                                                   Field(payment, "tbSUMK").Text = "100,00"
+                                                   Pick(payment, "cmbCountry", "840")
+                                                   Field(payment, "tbD_REFER").Text = Common.gBaseDate.ToString("dd.MM.yyyy")
+                                                   Field(payment, "tbREGNB1").Text = "2629"
+                                                   Field(payment, "tbREGNB2").Text = "0000"
+                                                   Pick(payment, "cmbPR_PRED_DOC", "4")
+                                                   DocumentJobs.Handler(payment, "btnSave_Click", payment, EventArgs.Empty)
+                                                   If Not payment.IsDisposed Then payment.Close()
+                                               End Sub)
+                                           DocumentJobs.Handler(card, "mnuOtherBank_Click", card, EventArgs.Empty)
+                                       End Sub), DialogResult.Yes)
+
+            Assert.Equal({"Платеж добавлен."}, jobs.Messages)
+            Dim added = jobs.Rows("OPLATA_VBK_SELECT", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a).Rows.Cast(Of DataRow).Single()
+            Assert.Equal("11100", CStr(added("KODOP")).Trim())
+            Assert.Equal("2629/0000", CStr(added("REGNB")))
+        End Using
+    End Sub
+
 End Class
