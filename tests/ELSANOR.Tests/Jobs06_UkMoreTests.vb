@@ -223,4 +223,30 @@ Public Class Jobs06_UkMoreTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub GasPaymentRequest172U_IsFormedWithItsMessages() ' 6.7 (the UK's counterparty, transfer row and payment as the VBK reads them)
+        Using jobs As New DocumentJobs(db)
+            Dim a = Registered(jobs, "24020001/1481/0000/1/1")
+            jobs.Insert("IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a, "@NAMEP", "Gas Supplier Ltd", "@KODS", "840", "@NAMES", "США")
+            jobs.Insert("PS_PEREVOD_INSERT", "@PEREVOD_ID", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a, "@NPP", 1, "@REGNB", "1000/0000")
+            jobs.Insert("OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a, "@DIRECTION", "1", "@D_REFER", New Date(2024, 3, 1), "@KODOP", "11100", "@VALP", "840", "@SUMP", 100D)
+            ReadBCCASSET()
+            Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+
+            jobs.Driving(Of FrmUK_Contract)(Sub() frm.Edit(),
+                Sub(card) OnCard(card, Sub()
+                                           Pick(card, "cmbU172InfoResult", "требования соблюдены")
+                                           DocumentJobs.Handler(card, "btnU172CreateRequest_Click", card, EventArgs.Empty)
+                                       End Sub), DialogResult.Yes)
+
+            Assert.StartsWith("Запрос на предоставление сведений сформирован.", jobs.Messages.Last())
+            Dim request = jobs.Rows("U172_INFO_SELECT", "@PS_ID", a).Rows.Cast(Of DataRow).Single()
+            Assert.Equal(1, CInt(request("INFO_RESULT")))
+            Dim files = jobs.Rows("U172_INFO_SELECT_BY_ID", "@NPP", request("NPP")).Rows(0)
+            Assert.Contains("<Pasport>24020001/1481/0000/1/1</Pasport>", Text.Encoding.ASCII.GetString(CType(files("ES_XML"), Byte())))
+            Assert.Contains("<Kod_Plat>11100</Kod_Plat>", Text.Encoding.ASCII.GetString(CType(files("ES_XML_DOP"), Byte())))
+            Assert.NotEmpty(CType(files("ES_PDF"), Byte()))
+        End Using
+    End Sub
+
 End Class
