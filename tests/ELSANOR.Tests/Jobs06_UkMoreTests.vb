@@ -85,34 +85,57 @@ Public Class Jobs06_UkMoreTests
         watch.Start()
     End Sub
 
+    ''' <summary>
+    ''' A new trade contract card opened as «Добавить» → «Учтенный контракт» does, for a client's contract: the user picks the
+    ''' kind of contract (the number is generated), the client's sign, the contract, and (when given) the way and date the
+    ''' documents came, then presses «Добавить». Returns the contract's DOG_ID; seen(card) looks at the card before it closes.
+    ''' </summary>
+    Private Shared Function AddingTradeContract(jobs As DocumentJobs, documentsGiven As Boolean, Optional seen As System.Action(Of Form) = Nothing) As Integer
+        jobs.Rows("RESIDENTS_UPDATE", "@RESIDENT_ID", jobs.ResidentID, "@TYPE", "U", "@DGR", New Date(2010, 1, 15), "@OGRN", "1027700000001", "@INN", "7700000001", "@KPP", "770001001")
+        Dim partner = jobs.Insert("IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", jobs.ResidentID, "@NAMEP", "Lieferant GmbH", "@KODS", "276", "@TYPE", "1", "@NAME_TYPE", "Юридическое лицо")
+        Dim dog = jobs.Insert("DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", jobs.ResidentID, "@DOG_NPP", 1, "@LAST_DOG_NPP", 1, "@IS_CONTRACT", 1,
+                              "@VID_KONTR", "1", "@PARTNER_ID", partner, "@N_KONTR", "К-1", "@D_KONTR", New Date(2024, 1, 10), "@KVALK", "840",
+                              "@SUMK", 1000D, "@NAMEV", "Доллар США", "@D_END", New Date(2025, 12, 31))
+        Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+
+        jobs.Driving(Of FrmUK_Contract)(Sub() frm.Add(True),
+            Sub(card) OnCard(card, Sub()
+                                       Pick(card, "cmbContractCode", "1")
+                                       Pick(card, "cmbPR_RES", "1")
+                                       If documentsGiven Then
+                                           Pick(card, "cmbTYPE_DOC_PRED", "2")
+                                           Field(card, "tbDATE_DOC_PRED").Text = Common.gBaseDate.ToString("dd.MM.yyyy")
+                                       End If
+                                       WhenOpen(Of FrmDogovorSelection)(Sub(f) DocumentJobs.Handler(f, "btnSelect_Click", f, EventArgs.Empty))
+                                       DocumentJobs.Handler(card, "btnDogovorSelect_Click", card, EventArgs.Empty)
+                                       DocumentJobs.Handler(card, "btnSave_Click", card, EventArgs.Empty)
+                                       If seen IsNot Nothing AndAlso Not card.IsDisposed Then seen(card)
+                                   End Sub), DialogResult.Yes)
+        Return dog
+    End Function
+
     <Fact>
     Public Sub RegisterTradeContract_SavesTheNewUKWithItsGeneratedNumber() ' 6.2
         Using jobs As New DocumentJobs(db)
-            jobs.Rows("RESIDENTS_UPDATE", "@RESIDENT_ID", jobs.ResidentID, "@TYPE", "U", "@DGR", New Date(2010, 1, 15), "@OGRN", "1027700000001", "@INN", "7700000001", "@KPP", "770001001")
-            Dim partner = jobs.Insert("IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", jobs.ResidentID, "@NAMEP", "Lieferant GmbH", "@KODS", "276", "@TYPE", "1", "@NAME_TYPE", "Юридическое лицо")
-            Dim dog = jobs.Insert("DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", jobs.ResidentID, "@DOG_NPP", 1, "@LAST_DOG_NPP", 1, "@IS_CONTRACT", 1,
-                                  "@VID_KONTR", "1", "@PARTNER_ID", partner, "@N_KONTR", "К-1", "@D_KONTR", New Date(2024, 1, 10), "@KVALK", "840",
-                                  "@SUMK", 1000D, "@NAMEV", "Доллар США", "@D_END", New Date(2025, 12, 31))
-            Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
-
-            jobs.Driving(Of FrmUK_Contract)(Sub() frm.Add(True),
-                Sub(card) OnCard(card, Sub()
-                                           Dim code = CType(Field(card, "cmbContractCode"), ComboBox)
-                                           code.SelectedIndex = code.FindString("1")
-                                           Dim resident = CType(Field(card, "cmbPR_RES"), ComboBox)
-                                           resident.SelectedIndex = resident.FindString("1")
-                                           Dim way = CType(Field(card, "cmbTYPE_DOC_PRED"), ComboBox)
-                                           way.SelectedIndex = way.FindString("2")
-                                           Field(card, "tbDATE_DOC_PRED").Text = Common.gBaseDate.ToString("dd.MM.yyyy")
-                                           WhenOpen(Of FrmDogovorSelection)(Sub(f) DocumentJobs.Handler(f, "btnSelect_Click", f, EventArgs.Empty))
-                                           DocumentJobs.Handler(card, "btnDogovorSelect_Click", card, EventArgs.Empty)
-                                           DocumentJobs.Handler(card, "btnSave_Click", card, EventArgs.Empty)
-                                       End Sub), DialogResult.Yes)
+            Dim dog = AddingTradeContract(jobs, True)
 
             Assert.Equal("Информация о постановке на учёт контракта добавлена в базу данных.", jobs.Messages.Last())
             Dim uk = jobs.Rows("UK_SELECT", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single()
             Assert.Matches("^" & Common.gBaseDate.ToString("yyMM") & "[0-9]{4}/1000/0000/1/1$", CStr(uk("N_PS")))
             Assert.Equal(dog, CInt(uk("DOG_ID")))
+        End Using
+    End Sub
+
+    ''' <summary>A refused check of a field on a section not shown switches the card to that section (here «Справочная информация»).</summary>
+    <Fact>
+    Public Sub RegisterTradeContract_WithoutTheWayDocumentsCame_IsRefusedOnItsSection() ' 6.2
+        Using jobs As New DocumentJobs(db)
+            Dim section As Object = Nothing
+            AddingTradeContract(jobs, False, Sub(card) section = CType(Field(card, "cmbVBKSection"), ComboBox).SelectedValue)
+
+            Assert.StartsWith("Укажите способ и дату представления резидентом документов", jobs.Messages.Last())
+            Assert.Equal("DOP", section)
+            Assert.Empty(jobs.Rows("UK_SELECT", "@RESIDENT_ID", jobs.ResidentID).Rows)
         End Using
     End Sub
 
