@@ -306,9 +306,9 @@ Public Class SqlStore
             Case "PR_SELECT"
                 Return 0
             Case "PR_READY_SELECT"
-                ' A contract is ready to be chosen for a new UK while no UK names it.
+                ' A contract is ready to be chosen for a new UK while no UK of its client names it.
                 Dim ps As Table = Nothing
-                Return If(tables.TryGetValue("PS", ps) AndAlso ps.Rows.Any(Function(x) Normal(Cell(x, "DOG_ID")) = Normal(Cell(r, "DOG_ID"))), DBNull.Value, CObj(1))
+                Return If(tables.TryGetValue("PS", ps) AndAlso ps.Rows.Any(Function(x) Normal(Cell(x, "DOG_ID")) = Normal(Cell(r, "DOG_ID")) AndAlso Normal(Cell(x, "RESIDENT_ID")) = Normal(Cell(r, "RESIDENT_ID"))), DBNull.Value, CObj(1))
             Case "PR_LAST"
                 ' The last addendum of a contract: no row of its DOG_ID with a higher DOG_NPP.
                 Dim dogovor As Table = Nothing

@@ -247,6 +247,43 @@ Public Class Jobs06_UkMoreTests
     End Sub
 
     <Fact>
+    Public Sub DocumentFromATransferredVBK_IsAddedToSectionIII() ' 6.6
+        Using jobs As New DocumentJobs(db)
+            Dim a = Registered(jobs, "24020001/1481/0000/1/1")
+            jobs.Insert("CONFIRM_DOC_NAMES_INSERT", "@RC", "@KOD", "02_3", "@NAMED", "Акт выполненных работ")
+            Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+
+            jobs.Driving(Of FrmUK_Contract)(Sub() frm.Edit(),
+                Sub(card) OnCard(card, Sub()
+                                           CType(Field(card, "cmbVBKSection"), ComboBox).SelectedValue = "R3"
+                                           CType(Field(card, "tabs"), TabControl).SelectedTab = CType(Field(card, "tabRIII_I"), TabPage)
+                                           WhenOpen(Of FrmSPR_CONFIRM_VBKD)(
+                                               Sub(document)
+                                                   Field(document, "tbD_DOC").Text = Common.gBaseDate.ToString("dd.MM.yyyy")
+                                                   Pick(document, "cmbKODD", "02_3")
+                                                   Field(document, "tbN_GTD").Text = "А-1"
+                                                   Pick(document, "cmbVALP", "840")
+                                                   Field(document, "tbSUMP").Text = "100,00"
+                                                   Pick(document, "cmbVALK", "840")
+                                                   Field(document, "tbSUMK").Text = "100,00"
+                                                   Pick(document, "cmbPRIZ_POST", "1")
+                                                   Pick(document, "cmbKODS", "840")
+                                                   Field(document, "tbREGNB1").Text = "2629"
+                                                   Field(document, "tbREGNB2").Text = "0000"
+                                                   DocumentJobs.Handler(document, "btnSave_Click", document, EventArgs.Empty)
+                                                   If Not document.IsDisposed Then document.Close()
+                                               End Sub)
+                                           DocumentJobs.Handler(card, "mnuOtherBank_Click", card, EventArgs.Empty)
+                                       End Sub), DialogResult.Yes)
+
+            Assert.Equal("Подтверждающий документ добавлен.", jobs.Messages.Last())
+            Dim added = jobs.Rows("SPR_CONFIRM_VBK_SELECT", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a).Rows.Cast(Of DataRow).Single()
+            Assert.Equal("02_3", CStr(added("KODD")).Trim())
+            Assert.Equal("2629/0000", CStr(added("REGNB")))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub GasPaymentRequest172U_IsFormedWithItsMessages() ' 6.7 (the UK's counterparty, transfer row and payment as the VBK reads them)
         Using jobs As New DocumentJobs(db)
             Dim a = Registered(jobs, "24020001/1481/0000/1/1")
