@@ -92,6 +92,7 @@ Public Class SqlStore
             Dim res As New CallResult()
             If name = "RESIDENTS_MOVE_REKVIZIT_TO_UK" Then Return MoveRequisitesToUK(args)
             If name = "COUNT_INF" Then Return CountInf(args)
+            If name.StartsWith("PS_UK_CONVERT_") Then Return ConvertAllTo181(name, args)
             ' A line of a text file loaded (RESIDENTS_LOAD_FROM_CSV, LOG_IN_OUT_LOAD_FROM_CSV) is a new row of its table.
             If name.EndsWith("_LOAD_FROM_CSV") Then name = name.Substring(0, name.Length - "_LOAD_FROM_CSV".Length) & "_INSERT"
             If name = "RESIDENTS_MOVE" OrElse name = "PS_MOVE" OrElse name = "DOGOVOR_MOVE" Then Return MoveToClient(args)
@@ -100,12 +101,11 @@ Public Class SqlStore
             If name = "DOCUMENTS_CLOSE_OPEN" Then Return CloseOpenDocuments(args)
             If name.EndsWith("_SAVE_VALUE") Then Return SaveValue(name.Substring(0, name.Length - "_SAVE_VALUE".Length), args)
             If name = "PS_SELECT_DOUBLE" Then Return DoubleContracts()
-            ' *_DEF_NUM_ARJ: the next number of an archive among its table's rows of the passed day, as the return value.
-            If name.EndsWith("_DEF_NUM_ARJ") Then
-                res = NextNumber(name.Substring(0, name.Length - "_DEF_NUM_ARJ".Length), "NUM_ARJ", args)
-                res.Status = CInt(res.Sets(0).Rows(0)(0))
-                Return res
-            End If
+            If name = "MAKE_N_PS" Then Return NewContractNumber(args)
+            If name = "PRINT_VBK_SPD" Then Return DocumentsToPrint(args)
+            If name = "XML_LOAD_RESIDENTS" OrElse name = "XML_LOAD_PS" OrElse name = "XML_LOAD_SPR_CONFIRM" Then FindLoaded(name, args)
+            ' A PD of a customs declaration loaded from an АСВКБ file (XML_LOAD_SPR_CONFIRM_DT) is a new PD row.
+            If name = "XML_LOAD_SPR_CONFIRM_DT" Then name = "SPR_CONFIRM_INSERT"
             If name.StartsWith("XML_VBK_LOAD_VBK_") Then Return LoadVbk(name, args)
             If name = "PS_ALL_PEREOF" Then Return ChangeUk(args)
             If name = "XML_VBK_MOVE_SELECT" Then Return VbkToMove(args)
@@ -140,6 +140,8 @@ Public Class SqlStore
             For Each a In args
                 If Not a.Name.StartsWith("#") Then passed(a.Name) = a.Value
             Next
+            ' The kinds of contracts are read by type (VK.Vid_KontrRead): 0 all, 1 contracts, 2 credit agreements.
+            If name = "VID_KONTR_SELECT" AndAlso passed.ContainsKey("TYPE") AndAlso Normal(passed("TYPE")) = "0" Then passed.Remove("TYPE")
             Dim key As String = Nothing
             If tableName <> "" Then keys.TryGetValue(tableName, key)
             ' A change whose line names its own key (a receipt finds its archive by file name) looks the row up by it.
@@ -301,8 +303,8 @@ Public Class SqlStore
     Private Shared ReadOnly NoArgs As New Dictionary(Of String, Object)
 
     ''' <summary>A column the selecting procedures compute, not stored: the days left to D_END (KOL_DAY, 0 without
-    ''' one), the user's mark PR_SELECT (0, none made), the sum of a PD or payment distributed (SUMK_RASP) and left
-    ''' (SUMK_OSTATOK); any other is NULL.</summary>
+    ''' one), the user's mark PR_SELECT (0, none made) or MARK (False, none ticked), the sum of a PD or payment distributed (SUMK_RASP) and left
+    ''' (SUMK_OSTATOK), whether a contract is free for a new UK (PR_READY_SELECT) and its last addendum (PR_LAST); any other is NULL.</summary>
     Private Function Computed(column As String, r As Dictionary(Of String, Object)) As Object
         Select Case column.ToUpperInvariant()
             Case "SUMK_RASP", "SUMK_RASP_PD"
@@ -314,6 +316,16 @@ Public Class SqlStore
                 Return If(TypeOf d Is Date, CInt((DirectCast(d, Date).Date - Today).TotalDays), 0)
             Case "PR_SELECT"
                 Return 0
+            Case "PR_READY_SELECT"
+                ' A contract is ready to be chosen for a new UK while no UK of its client names it.
+                Dim ps As Table = Nothing
+                Return If(tables.TryGetValue("PS", ps) AndAlso ps.Rows.Any(Function(x) Normal(Cell(x, "DOG_ID")) = Normal(Cell(r, "DOG_ID")) AndAlso Normal(Cell(x, "RESIDENT_ID")) = Normal(Cell(r, "RESIDENT_ID"))), DBNull.Value, CObj(1))
+            Case "PR_LAST"
+                ' The last addendum of a contract: no row of its DOG_ID with a higher DOG_NPP.
+                Dim dogovor As Table = Nothing
+                Return If(tables.TryGetValue("DOGOVOR", dogovor) AndAlso dogovor.Rows.Any(Function(x) Normal(Cell(x, "DOG_ID")) = Normal(Cell(r, "DOG_ID")) AndAlso Amount(Cell(x, "DOG_NPP")) > Amount(Cell(r, "DOG_NPP"))), 0, 1)
+            Case "MARK"
+                Return False
         End Select
         Return Answer(column, Nothing, Nothing, Nothing, NoArgs)
     End Function
@@ -552,6 +564,44 @@ Public Class SqlStore
         Return res
     End Function
 
+    ''' <summary>The mass conversion of the bank's deal passports to the form of 181-И. Those it takes are the open ones
+    ''' (no PR_CLOSE, no D_CLOSE) in another form (PRIZ_138 given, not 2): PS_UK_CONVERT_COUNT counts them into
+    ''' @COUNT_FOR_CONVERT, PS_UK_CONVERT_ALL brings them to 181-И (PRIZ_138 = 2) and marks them converted (PR_CONVERT_ALL),
+    ''' PS_UK_CONVERT_LIST lists the marked ones still in 181-И with their client's name, INN and KPP.</summary>
+    Private Function ConvertAllTo181(name As String, args As List(Of SqlArg)) As CallResult
+        Dim bank = Normal(args.First(Function(a) a.Name.Equals("BANK_ID", StringComparison.OrdinalIgnoreCase)).Value)
+        Dim ps As Table = Nothing, residents As Table = Nothing
+        If Not tables.TryGetValue("PS", ps) Then ps = New Table()
+        tables.TryGetValue("RESIDENTS", residents)
+        Dim ofBank = ps.Rows.Where(Function(r) TypeOf Cell(r, "BANK_ID") Is DBNull OrElse Normal(Cell(r, "BANK_ID")) = bank).ToList()
+        Dim open = ofBank.Where(Function(r) TypeOf Cell(r, "PR_CLOSE") Is DBNull AndAlso TypeOf Cell(r, "D_CLOSE") Is DBNull AndAlso
+                                           Not TypeOf Cell(r, "PRIZ_138") Is DBNull AndAlso Normal(Cell(r, "PRIZ_138")) <> "2").ToList()
+        Dim res As New CallResult()
+        Dim rs As New ResultSet()
+        Select Case name
+            Case "PS_UK_CONVERT_COUNT"
+                res.Outputs("COUNT_FOR_CONVERT") = open.Count
+            Case "PS_UK_CONVERT_ALL"
+                For Each r In open
+                    r("PRIZ_138") = "2"
+                    r("PR_CONVERT_ALL") = 1 : AddColumn(ps, "PR_CONVERT_ALL")
+                Next
+                Save()
+            Case "PS_UK_CONVERT_LIST"
+                rs.Columns.AddRange(procs(name).Sets(0))
+                For Each r In ofBank.Where(Function(x) Normal(Cell(x, "PR_CONVERT_ALL")) = "1" AndAlso Normal(Cell(x, "PRIZ_138")) = "2")
+                    Dim client = If(residents Is Nothing, Nothing, residents.Rows.FirstOrDefault(Function(c) Normal(Cell(c, "RESIDENT_ID")) = Normal(Cell(r, "RESIDENT_ID"))))
+                    rs.Rows.Add(rs.Columns.Select(Function(c) If(client IsNot Nothing AndAlso (c = "NAMER" OrElse c = "INN" OrElse c = "KPP"), Cell(client, c), Cell(r, c))).ToArray())
+                Next
+                res.Sets.Add(rs)
+                Return res
+        End Select
+        rs.Columns.Add("RC")
+        rs.Rows.Add(New Object() {0})
+        res.Sets.Add(rs)
+        Return res
+    End Function
+
     ''' <summary>COUNT_INF: how many records of each kind client @RESIDENT_ID has, each COUNT_<TABLE>[_ALL|_ROWS] counting
     ''' the client's rows of that table (_PS those under a UK, _NO_PS the others); a kind not kept here counts 0.</summary>
     Private Function CountInf(args As List(Of SqlArg)) As CallResult
@@ -637,7 +687,110 @@ Public Class SqlStore
         Return res
     End Function
 
+    ''' <summary>XML_LOAD_RESIDENTS, XML_LOAD_PS: the checks of a record of an АСВКБ file answer the record already kept
+    ''' that it names, else 0 (a new one): the bank's client of the INN passed (and of the KPP, when passed), the UK of the
+    ''' number passed (the client's, when the client is known) with its number and date; for a PD, the client's PD of that
+    ''' UK with the declaration number passed (its certificate SPR_ID, NPP and PD_ID), else a new certificate number.</summary>
+    Private Sub FindLoaded(name As String, args As List(Of SqlArg))
+        Dim passed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+        For Each a In args
+            passed(a.Name) = a.Value
+        Next
+        Dim given = Function(k As String) passed.ContainsKey(k) AndAlso Not TypeOf passed(k) Is DBNull AndAlso TdsType.ToText(passed(k)).Trim() <> ""
+        Dim answer = Sub(k As String, v As Object)
+                         For Each a In args.Where(Function(x) x.Name.Equals(k, StringComparison.OrdinalIgnoreCase))
+                             a.Value = v
+                         Next
+                     End Sub
+        Dim t As Table = Nothing
+        If name = "XML_LOAD_RESIDENTS" Then
+            If Not given("RESIDENTS__INN") OrElse Not tables.TryGetValue("RESIDENTS", t) Then Return
+            Dim found = t.Rows.FirstOrDefault(Function(r) Normal(Cell(r, "BANK_ID")) = Normal(passed("BANK_ID")) AndAlso
+                                                  Normal(Cell(r, "INN")) = Normal(passed("RESIDENTS__INN")) AndAlso
+                                                  (Not given("RESIDENTS__KPP") OrElse Normal(Cell(r, "KPP")) = Normal(passed("RESIDENTS__KPP"))))
+            If found IsNot Nothing Then answer("RESIDENT_ID_OUT", Cell(found, "RESIDENT_ID"))
+        ElseIf name = "XML_LOAD_SPR_CONFIRM" Then
+            If Not tables.TryGetValue("SPR_CONFIRM", t) Then t = New Table()
+            Dim bank = t.Rows.Where(Function(r) Normal(Cell(r, "BANK_ID")) = Normal(passed("BANK_ID"))).ToList()
+            Dim found = bank.FirstOrDefault(Function(r) given("SPR_CONFIRM__N_GTD") AndAlso Normal(Cell(r, "N_GTD")) = Normal(passed("SPR_CONFIRM__N_GTD")) AndAlso
+                                                Normal(Cell(r, "RESIDENT_ID")) = Normal(passed("RESIDENT_ID")) AndAlso
+                                                (Not given("PS_ID") OrElse Normal(Cell(r, "PS_ID")) = Normal(passed("PS_ID"))))
+            If found IsNot Nothing Then
+                answer("SPR_ID", Cell(found, "SPR_ID")) : answer("NPP", Cell(found, "NPP")) : answer("PD_ID", Cell(found, "PD_ID"))
+            Else
+                Dim last = bank.Select(Function(r) Cell(r, "SPR_ID")).Where(Function(v) Not TypeOf v Is DBNull).Select(Function(v) CInt(Decimal.Parse(Normal(v), CultureInfo.InvariantCulture))).DefaultIfEmpty(0).Max()
+                answer("SPR_ID", last + 1) : answer("NPP", DBNull.Value) : answer("PD_ID", DBNull.Value)
+            End If
+        Else
+            If Not given("PS__N_PS") OrElse Not tables.TryGetValue("PS", t) Then Return
+            Dim found = t.Rows.FirstOrDefault(Function(r) Normal(Cell(r, "BANK_ID")) = Normal(passed("BANK_ID")) AndAlso
+                                                  Normal(Cell(r, "N_PS")) = Normal(passed("PS__N_PS")) AndAlso
+                                                  (Not given("RESIDENT_ID") OrElse Normal(Cell(r, "RESIDENT_ID")) = Normal(passed("RESIDENT_ID"))))
+            If found IsNot Nothing Then
+                answer("PS_ID_OUT", Cell(found, "PS_ID"))
+                answer("N_PS_OUT", Cell(found, "N_PS"))
+                answer("D_PS_OUT", Cell(found, "D_PS"))
+            End If
+        End If
+    End Sub
+
+    ''' <summary>PRINT_VBK_SPD: the documents of the bank's registered contracts (of client @RESIDENT_ID when given) to print,
+    ''' per UK its VBK and its section I, per certificate (SPR_ID of the PD rows) its SPD; the file-name kind says contract
+    ''' (type 1-4, 9 in the UK number) or credit. The period bounds passed are not kept columns here and filter nothing.</summary>
+    Private Function DocumentsToPrint(args As List(Of SqlArg)) As CallResult
+        Dim passed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+        For Each a In args.Where(Function(x) Not x.Name.StartsWith("#"))
+            passed(a.Name) = a.Value
+        Next
+        Dim rs As New ResultSet()
+        rs.Columns.AddRange(procs("PRINT_VBK_SPD").Sets(0))
+        Dim clients As Table = Nothing, uk As Table = Nothing, pd As Table = Nothing
+        If Not tables.TryGetValue("RESIDENTS", clients) Then clients = New Table()
+        If Not tables.TryGetValue("PS", uk) Then uk = New Table()
+        If Not tables.TryGetValue("SPR_CONFIRM", pd) Then pd = New Table()
+        Dim add = Sub(kind As String, fileKind As String, r As Dictionary(Of String, Object), sprID As Object)
+                      Dim client = clients.Rows.FirstOrDefault(Function(c) Normal(Cell(c, "RESIDENT_ID")) = Normal(Cell(r, "RESIDENT_ID")))
+                      Dim ukRow = uk.Rows.FirstOrDefault(Function(u) Normal(Cell(u, "PS_ID")) = Normal(Cell(r, "PS_ID")))
+                      Dim values As New Dictionary(Of String, Object) From {
+                          {"REC_TYPE_PRINT", kind}, {"REC_UK", If(ukRow Is Nothing, DBNull.Value, Cell(ukRow, "N_PS"))},
+                          {"REC_NAMER", If(client Is Nothing, DBNull.Value, Cell(client, "NAMER"))}, {"REC_RESIDENT_ID", Cell(r, "RESIDENT_ID")},
+                          {"REC_PS_ID", Cell(r, "PS_ID")}, {"REC_SPR_ID", sprID}, {"REC_TYPE_FILE_NAME", fileKind},
+                          {"REC_TELEX", If(client Is Nothing, DBNull.Value, Cell(client, "TELEX"))}, {"ID", rs.Rows.Count + 1}, {"SPR_GUID", DBNull.Value}}
+                      rs.Rows.Add(rs.Columns.Select(Function(c) If(values.ContainsKey(c), values(c), DBNull.Value)).ToArray())
+                  End Sub
+        For Each r In uk.Rows.Where(Function(x) Matches(x, passed, uk))
+            Dim type = Mid(TdsType.ToText(Cell(r, "N_PS")), 20, 1)
+            Dim contract = type <> "" AndAlso "12349".Contains(type)
+            add("ВБК", If(contract, "VBKC", "VBKK"), r, DBNull.Value)
+            add("Раздел I ВБК", If(contract, "IVBKC", "IVBKK"), r, DBNull.Value)
+        Next
+        Dim certificates = pd.Rows.Where(Function(x) Matches(x, passed, pd) AndAlso Not TypeOf Cell(x, "SPR_ID") Is DBNull)
+        For Each g In certificates.GroupBy(Function(x) Normal(Cell(x, "RESIDENT_ID")) & "|" & Normal(Cell(x, "SPR_ID")))
+            add("СПД", "SPD", g.First(), Cell(g.First(), "SPR_ID"))
+        Next
+        Dim res As New CallResult()
+        res.Sets.Add(rs)
+        Return res
+    End Function
+
     ''' <summary>PS_SELECT_DOUBLE: the registered contracts (no D_CLOSE) whose number another registered contract has too.</summary>
+    ''' <summary>MAKE_N_PS: the first part of a new unique number, the year and month of @BASE_DATE (YYMM) and the next
+    ''' four-digit number after the numbers of that month.</summary>
+    Private Function NewContractNumber(args As List(Of SqlArg)) As CallResult
+        Dim passed = args.ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim month = TdsType.ToDate(passed("BASE_DATE")).ToString("yyMM", CultureInfo.InvariantCulture)
+        Dim t As Table = Nothing
+        If Not tables.TryGetValue("PS", t) Then t = New Table()
+        Dim last = t.Rows.Select(Function(r) TdsType.ToText(Cell(r, "N_PS"))).Where(Function(n) n.Length >= 8 AndAlso n.StartsWith(month) AndAlso IsNumeric(n.Substring(4, 4))).
+            Select(Function(n) CInt(n.Substring(4, 4))).DefaultIfEmpty(0).Max()
+        Dim rs As New ResultSet()
+        rs.Columns.Add("N_PS")
+        rs.Rows.Add(New Object() {month & (last + 1).ToString("0000")})
+        Dim res As New CallResult()
+        res.Sets.Add(rs)
+        Return res
+    End Function
+
     Private Function DoubleContracts() As CallResult
         Dim t As Table = Nothing
         If Not tables.TryGetValue("PS", t) Then t = New Table()
@@ -940,7 +1093,8 @@ Public Class SqlStore
 
     ''' <summary>A *_DEF_* or *_SELECT_NEXT_* procedure of one answer column (SPR_VAL_OPR_DEF_SPR_ID, OPLATA_DEF_NPP,
     ''' SPR_CONFIRM_SELECT_NEXT_SPR_ID, ...): the next free number of that column among the rows of its table that match
-    ''' the passed parameters, as its answer and its OUTPUT parameter.</summary>
+    ''' the passed parameters, as its answer, its OUTPUT parameter and its return value (the 4498-У archive forms read
+    ''' it there).</summary>
     Private Function NextNumber(tableName As String, column As String, args As List(Of SqlArg)) As CallResult
         Dim passed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
         For Each a In args
@@ -964,6 +1118,7 @@ Public Class SqlStore
         For Each a In args.Where(Function(x) x.IsOutput)
             res.Outputs(a.Name) = CInt(max + 1)
         Next
+        res.Status = CInt(max + 1)
         Return res
     End Function
 
@@ -1082,21 +1237,28 @@ Public Class SqlStore
         Dim result As New Dictionary(Of String, Table)(StringComparer.OrdinalIgnoreCase)
         Dim t As Table = Nothing
         Dim types As String() = Nothing
+        Dim names As String() = Nothing
         For Each line In lines
             If line = "" OrElse line.StartsWith("#") Then Continue For
             If line.StartsWith("[") AndAlso line.EndsWith("]") Then
-                t = New Table()
-                result(line.Substring(1, line.Length - 2)) = t
+                ' A table named again (rows added at the end of the seed) takes more rows, under their own header.
+                If Not result.TryGetValue(line.Substring(1, line.Length - 2), t) Then
+                    t = New Table()
+                    result(line.Substring(1, line.Length - 2)) = t
+                End If
                 types = Nothing
             ElseIf types Is Nothing Then
                 Dim header = line.Split(ControlChars.Tab)
-                t.Columns.AddRange(header.Select(Function(h) h.Split(":"c)(0)))
+                names = header.Select(Function(h) h.Split(":"c)(0)).ToArray()
+                For Each n In names
+                    AddColumn(t, n)
+                Next
                 types = header.Select(Function(h) If(h.Contains(":"), h.Split(":"c)(1), "s")).ToArray()
             Else
                 Dim cells = line.Split(ControlChars.Tab)
                 Dim row As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
                 For c = 0 To Math.Min(cells.Length, types.Length) - 1
-                    row(t.Columns(c)) = FromCell(cells(c), types(c))
+                    row(names(c)) = FromCell(cells(c), types(c))
                 Next
                 t.Rows.Add(row)
             End If

@@ -1,0 +1,312 @@
+' Group 6: more jobs on the cards of registered contracts (УК) and deal passports (ПС).
+
+<Collection("Database")>
+Public Class Jobs06_UkMoreTests
+    Private ReadOnly db As DatabaseFixture
+
+    Public Sub New(db As DatabaseFixture)
+        Me.db = db
+    End Sub
+
+    ''' <summary>The client typed a legal entity, as the client card saves it; a registered contract of it (PRIZ_138 "2" the 181-И form, "" a passport of 117-И).</summary>
+    Private Shared Function Registered(jobs As DocumentJobs, nPS As String, Optional isContract As Integer = 1, Optional priz138 As String = "2") As Integer
+        jobs.Rows("RESIDENTS_UPDATE", "@RESIDENT_ID", jobs.ResidentID, "@TYPE", "U", "@DGR", New Date(2010, 1, 15))
+        Return jobs.Insert("UK_INSERT", "@PS_ID", "@RESIDENT_ID", jobs.ResidentID, "@N_PS", nPS, "@D_PS", New Date(2024, 2, 1),
+                           "@PRIZ_138", priz138, "@IS_CONTRACT", isContract, "@NAMEB_OFORM", "АО «Банк»", "@NAMER", "ООО «Документы»", "@OGRN", "1027700000001", "@INN", "7700000001", "@KPP", "770001001", "@DOG_ID", 1, "@DOG_NPP", 1, "@DGR", New Date(2010, 1, 15), "@F2_R3_G10___F2_R3_1_G9", "1")
+    End Function
+
+    Private Shared Function Field(frm As Form, name As String) As Control
+        Return CType(frm.GetType().GetProperty(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(frm), Control)
+    End Function
+
+    ''' <summary>A step of the user on the open card, once its own message boxes (while it loads) are answered; then the card closed.</summary>
+    Private Shared Sub OnCard(card As Form, work As System.Action)
+        Dim later As New Timer With {.Interval = 100}
+        AddHandler later.Tick,
+            Sub()
+                If Not card.Modal OrElse Application.OpenForms.Cast(Of Form).Any(Function(f) f.GetType().Name = "MessageBoxForm") Then Return
+                later.Stop()
+                later.Dispose()
+                Try
+                    work()
+                Finally
+                    If Not card.IsDisposed Then card.Close()
+                End Try
+            End Sub
+        later.Start()
+    End Sub
+
+    ''' <summary>The card the list window opens for its current UK: its note changed and «Сохранить» pressed.</summary>
+    Private Shared Sub EditingTheNote(Of T As Form)(jobs As DocumentJobs)
+        Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+        jobs.Driving(Of T)(Sub() frm.Edit(),
+            Sub(card)
+                Field(card, "tbPRIM").Text = "изменено"
+                OnCard(card, Sub() DocumentJobs.Handler(card, "btnSave_Click", card, EventArgs.Empty))
+            End Sub, DialogResult.Yes)
+    End Sub
+
+    <Fact>
+    Public Sub EditRegisteredContract_SavesTheCardsChange() ' 6.4
+        Using jobs As New DocumentJobs(db)
+            Dim a = Registered(jobs, "24020001/1481/0000/1/1")
+
+            EditingTheNote(Of FrmUK_Contract)(jobs)
+
+            Assert.Equal("Изменения внесены в базу данных.", jobs.Messages.Last())
+            Assert.Equal("изменено", CStr(jobs.Rows("UK_SELECT", "@PS_ID", a).Rows(0)("PRIM")))
+        End Using
+    End Sub
+
+    ''' <summary>A credit agreement saved without the country of tab 9 (P_KODS NULL, as the card saves an empty one).</summary>
+    <Fact>
+    Public Sub EditRegisteredCreditAgreement_WithoutTheCountryOfTab9_SavesTheCardsChange() ' 6.4
+        Using jobs As New DocumentJobs(db)
+            Dim a = Registered(jobs, "24020001/1481/0000/5/1", isContract:=0)
+
+            EditingTheNote(Of FrmUK_Credit)(jobs)
+
+            Assert.Equal("Изменения внесены в базу данных.", jobs.Messages.Last())
+            Assert.Equal("изменено", CStr(jobs.Rows("UK_SELECT", "@PS_ID", a).Rows(0)("PRIM")))
+        End Using
+    End Sub
+
+    ''' <summary>A dialog of type T the program opens, handled once by the user's step.</summary>
+    Private Shared Sub WhenOpen(Of T As Form)(work As System.Action(Of T))
+        Dim watch As New Timer With {.Interval = 100}
+        AddHandler watch.Tick,
+            Sub()
+                Dim f = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Visible AndAlso x.Modal)
+                If f Is Nothing Then Return
+                watch.Stop()
+                watch.Dispose()
+                work(f)
+            End Sub
+        watch.Start()
+    End Sub
+
+    ''' <summary>
+    ''' A new trade contract card opened as «Добавить» → «Учтенный контракт» does, for a client's contract: the user picks the
+    ''' kind of contract (the number is generated), the client's sign, the contract, and (when given) the way and date the
+    ''' documents came, then presses «Добавить». Returns the contract's DOG_ID; seen(card) looks at the card before it closes.
+    ''' </summary>
+    Private Shared Function AddingTradeContract(jobs As DocumentJobs, documentsGiven As Boolean, Optional seen As System.Action(Of Form) = Nothing) As Integer
+        jobs.Rows("RESIDENTS_UPDATE", "@RESIDENT_ID", jobs.ResidentID, "@TYPE", "U", "@DGR", New Date(2010, 1, 15), "@OGRN", "1027700000001", "@INN", "7700000001", "@KPP", "770001001")
+        Dim partner = jobs.Insert("IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", jobs.ResidentID, "@NAMEP", "Lieferant GmbH", "@KODS", "276", "@TYPE", "1", "@NAME_TYPE", "Юридическое лицо")
+        Dim dog = jobs.Insert("DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", jobs.ResidentID, "@DOG_NPP", 1, "@LAST_DOG_NPP", 1, "@IS_CONTRACT", 1,
+                              "@VID_KONTR", "1", "@PARTNER_ID", partner, "@N_KONTR", "К-1", "@D_KONTR", New Date(2024, 1, 10), "@KVALK", "840",
+                              "@SUMK", 1000D, "@NAMEV", "Доллар США", "@D_END", New Date(2025, 12, 31))
+        Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+
+        jobs.Driving(Of FrmUK_Contract)(Sub() frm.Add(True),
+            Sub(card) OnCard(card, Sub()
+                                       Pick(card, "cmbContractCode", "1")
+                                       Pick(card, "cmbPR_RES", "1")
+                                       If documentsGiven Then
+                                           Pick(card, "cmbTYPE_DOC_PRED", "2")
+                                           Field(card, "tbDATE_DOC_PRED").Text = Common.gBaseDate.ToString("dd.MM.yyyy")
+                                       End If
+                                       WhenOpen(Of FrmDogovorSelection)(Sub(f) DocumentJobs.Handler(f, "btnSelect_Click", f, EventArgs.Empty))
+                                       DocumentJobs.Handler(card, "btnDogovorSelect_Click", card, EventArgs.Empty)
+                                       DocumentJobs.Handler(card, "btnSave_Click", card, EventArgs.Empty)
+                                       If seen IsNot Nothing AndAlso Not card.IsDisposed Then seen(card)
+                                   End Sub), DialogResult.Yes)
+        Return dog
+    End Function
+
+    <Fact>
+    Public Sub RegisterTradeContract_SavesTheNewUKWithItsGeneratedNumber() ' 6.2
+        Using jobs As New DocumentJobs(db)
+            Dim dog = AddingTradeContract(jobs, True)
+
+            Assert.Equal("Информация о постановке на учёт контракта добавлена в базу данных.", jobs.Messages.Last())
+            Dim uk = jobs.Rows("UK_SELECT", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single()
+            Assert.Matches("^" & Common.gBaseDate.ToString("yyMM") & "[0-9]{4}/1000/0000/1/1$", CStr(uk("N_PS")))
+            Assert.Equal(dog, CInt(uk("DOG_ID")))
+        End Using
+    End Sub
+
+    ''' <summary>A refused check of a field on a section not shown switches the card to that section (here «Справочная информация»).</summary>
+    <Fact>
+    Public Sub RegisterTradeContract_WithoutTheWayDocumentsCame_IsRefusedOnItsSection() ' 6.2
+        Using jobs As New DocumentJobs(db)
+            Dim section As Object = Nothing
+            AddingTradeContract(jobs, False, Sub(card) section = CType(Field(card, "cmbVBKSection"), ComboBox).SelectedValue)
+
+            Assert.StartsWith("Укажите способ и дату представления резидентом документов", jobs.Messages.Last())
+            Assert.Equal("DOP", section)
+            Assert.Empty(jobs.Rows("UK_SELECT", "@RESIDENT_ID", jobs.ResidentID).Rows)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RegisterCreditAgreement_SavesTheNewUKWithItsGeneratedNumber() ' 6.3
+        Using jobs As New DocumentJobs(db)
+            jobs.Rows("RESIDENTS_UPDATE", "@RESIDENT_ID", jobs.ResidentID, "@TYPE", "U", "@DGR", New Date(2010, 1, 15), "@OGRN", "1027700000001", "@INN", "7700000001", "@KPP", "770001001")
+            Dim partner = jobs.Insert("IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", jobs.ResidentID, "@NAMEP", "Kreditgeber AG", "@KODS", "276", "@TYPE", "1", "@NAME_TYPE", "Юридическое лицо")
+            Dim dog = jobs.Insert("DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", jobs.ResidentID, "@DOG_NPP", 1, "@LAST_DOG_NPP", 1, "@IS_CONTRACT", 0,
+                                  "@VID_KONTR", "5", "@PARTNER_ID", partner, "@N_KONTR", "КД-1", "@D_KONTR", New Date(2024, 1, 10), "@KVALK", "840",
+                                  "@SUMK", 5000D, "@NAMEV", "Доллар США", "@D_END", New Date(2026, 12, 31), "@F2_R3_G10___F2_R3_1_G9", "1")
+            Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+
+            jobs.Driving(Of FrmUK_Credit)(Sub() frm.Add(False),
+                Sub(card) OnCard(card, Sub()
+                                           Dim code = CType(Field(card, "cmbContractCode"), ComboBox)
+                                           code.SelectedIndex = code.FindString("5")
+                                           Dim resident = CType(Field(card, "cmbPR_RES"), ComboBox)
+                                           resident.SelectedIndex = resident.FindString("1")
+                                           Dim way = CType(Field(card, "cmbTYPE_DOC_PRED"), ComboBox)
+                                           way.SelectedIndex = way.FindString("2")
+                                           Field(card, "tbDATE_DOC_PRED").Text = Common.gBaseDate.ToString("dd.MM.yyyy")
+                                           WhenOpen(Of FrmDogovorSelection)(Sub(f) DocumentJobs.Handler(f, "btnSelect_Click", f, EventArgs.Empty))
+                                           DocumentJobs.Handler(card, "btnDogovorSelect_Click", card, EventArgs.Empty)
+                                           DocumentJobs.Handler(card, "btnSave_Click", card, EventArgs.Empty)
+                                       End Sub), DialogResult.Yes)
+
+            Assert.Equal("Информация о постановке на учёт кредитного договора добавлена в базу данных.", jobs.Messages.Last())
+            Dim uk = jobs.Rows("UK_SELECT", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single()
+            Assert.Matches("^" & Common.gBaseDate.ToString("yyMM") & "[0-9]{4}/1000/0000/5/1$", CStr(uk("N_PS")))
+            Assert.Equal(dog, CInt(uk("DOG_ID")))
+        End Using
+    End Sub
+
+    ''' <summary>The passport has one re-registration already: Mono's DataGrid of the list fails to take the focus while empty.</summary>
+    <Fact>
+    Public Sub ReRegisterDealPassport_AddsTheNextReRegistration() ' 6.5 (a passport of 117-И with one re-registration)
+        Using jobs As New DocumentJobs(db)
+            Dim a = Registered(jobs, "06120001/1000/0000/1/0", priz138:="")
+            Dim dog = jobs.Insert("DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", jobs.ResidentID, "@DOG_NPP", 1, "@LAST_DOG_NPP", 1, "@IS_CONTRACT", 1,
+                                  "@VID_KONTR", "1", "@N_KONTR", "К-1", "@D_KONTR", New Date(2006, 11, 10), "@KVALK", "840", "@SUMK", 1000D, "@D_END", New Date(2026, 12, 31))
+            jobs.Rows("UK_UPDATE", "@PS_ID", a, "@DOG_ID", dog, "@D_PS", New Date(2006, 12, 1))
+            jobs.Insert("RAZRESH_INSERT", "@RAZR_ID", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a, "@VALK", "840", "@SUM_RAZR", 1000D)
+            jobs.Insert("PS_MOD_INSERT", "@MOD_ID", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a, "@N_PS_MOD", "1", "@D_PS_MOD", New Date(2007, 3, 1))
+            Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+
+            jobs.Driving(Of FrmPS_Contract)(Sub() frm.Edit(),
+                Sub(card) OnCard(card, Sub()
+                                           WhenOpen(Of FrmPS_MOD)(
+                                               Sub(list)
+                                                   WhenOpen(Of FrmPS_MODD)(
+                                                       Sub(detail)
+                                                           Field(detail, "tbN_DOC_PEREOF").Text = "ДС-1"
+                                                           DocumentJobs.Handler(detail, "BtnAdd_Click", detail, EventArgs.Empty)
+                                                           detail.Close()
+                                                       End Sub)
+                                                   DocumentJobs.Handler(list, "BtnAdd_Click", list, EventArgs.Empty)
+                                                   list.Close()
+                                               End Sub)
+                                           DocumentJobs.Handler(card, "BtnPS_MOD_Click", card, EventArgs.Empty)
+                                       End Sub))
+
+            Assert.Equal("Информация добавлена.", jobs.Messages.Last())
+            Dim added = jobs.Rows("PS_MOD_SELECT", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a).Rows.Cast(Of DataRow).Single(Function(r) CStr(r("N_PS_MOD")).Trim() = "2")
+            Assert.Equal("ДС-1", CStr(added("N_DOC_PEREOF")))
+        End Using
+    End Sub
+
+    ''' <summary>A combo of a card set to its item that starts with the text, as the user picks it.</summary>
+    Private Shared Sub Pick(frm As Form, name As String, text As String)
+        Dim box = CType(Field(frm, name), ComboBox)
+        box.SelectedIndex = box.FindString(text)
+    End Sub
+
+    <Fact>
+    Public Sub PaymentFromATransferredVBK_IsAddedToSectionII() ' 6.6
+        Using jobs As New DocumentJobs(db)
+            Dim a = Registered(jobs, "24020001/1481/0000/1/1")
+            Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+
+            jobs.Driving(Of FrmUK_Contract)(Sub() frm.Edit(),
+                Sub(card) OnCard(card, Sub()
+                                           CType(Field(card, "cmbVBKSection"), ComboBox).SelectedValue = "R2"
+                                           CType(Field(card, "tabs"), TabControl).SelectedTab = CType(Field(card, "tabOplataInfo"), TabPage)
+                                           WhenOpen(Of FrmOplata_VBKD)(
+                                               Sub(payment)
+                                                   Pick(payment, "cmbDIRECTION", "1")
+                                                   Pick(payment, "cmbKODOP", "11100")
+                                                   Pick(payment, "cmbVALP", "840")
+                                                   Field(payment, "tbSUMP").Text = "100,00"
+                                                   Pick(payment, "cmbVALK", "840")
+                                                   Field(payment, "tbSUMK").Text = "100,00"
+                                                   Pick(payment, "cmbCountry", "840")
+                                                   Field(payment, "tbD_REFER").Text = Common.gBaseDate.ToString("dd.MM.yyyy")
+                                                   Field(payment, "tbREGNB1").Text = "2629"
+                                                   Field(payment, "tbREGNB2").Text = "0000"
+                                                   Pick(payment, "cmbPR_PRED_DOC", "4")
+                                                   DocumentJobs.Handler(payment, "btnSave_Click", payment, EventArgs.Empty)
+                                                   If Not payment.IsDisposed Then payment.Close()
+                                               End Sub)
+                                           DocumentJobs.Handler(card, "mnuOtherBank_Click", card, EventArgs.Empty)
+                                       End Sub), DialogResult.Yes)
+
+            Assert.Equal({"Платеж добавлен."}, jobs.Messages)
+            Dim added = jobs.Rows("OPLATA_VBK_SELECT", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a).Rows.Cast(Of DataRow).Single()
+            Assert.Equal("11100", CStr(added("KODOP")).Trim())
+            Assert.Equal("2629/0000", CStr(added("REGNB")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DocumentFromATransferredVBK_IsAddedToSectionIII() ' 6.6
+        Using jobs As New DocumentJobs(db)
+            Dim a = Registered(jobs, "24020001/1481/0000/1/1")
+            jobs.Insert("CONFIRM_DOC_NAMES_INSERT", "@RC", "@KOD", "02_3", "@NAMED", "Акт выполненных работ")
+            Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+
+            jobs.Driving(Of FrmUK_Contract)(Sub() frm.Edit(),
+                Sub(card) OnCard(card, Sub()
+                                           CType(Field(card, "cmbVBKSection"), ComboBox).SelectedValue = "R3"
+                                           CType(Field(card, "tabs"), TabControl).SelectedTab = CType(Field(card, "tabRIII_I"), TabPage)
+                                           WhenOpen(Of FrmSPR_CONFIRM_VBKD)(
+                                               Sub(document)
+                                                   Field(document, "tbD_DOC").Text = Common.gBaseDate.ToString("dd.MM.yyyy")
+                                                   Pick(document, "cmbKODD", "02_3")
+                                                   Field(document, "tbN_GTD").Text = "А-1"
+                                                   Pick(document, "cmbVALP", "840")
+                                                   Field(document, "tbSUMP").Text = "100,00"
+                                                   Pick(document, "cmbVALK", "840")
+                                                   Field(document, "tbSUMK").Text = "100,00"
+                                                   Pick(document, "cmbPRIZ_POST", "1")
+                                                   Pick(document, "cmbKODS", "840")
+                                                   Field(document, "tbREGNB1").Text = "2629"
+                                                   Field(document, "tbREGNB2").Text = "0000"
+                                                   DocumentJobs.Handler(document, "btnSave_Click", document, EventArgs.Empty)
+                                                   If Not document.IsDisposed Then document.Close()
+                                               End Sub)
+                                           DocumentJobs.Handler(card, "mnuOtherBank_Click", card, EventArgs.Empty)
+                                       End Sub), DialogResult.Yes)
+
+            Assert.Equal("Подтверждающий документ добавлен.", jobs.Messages.Last())
+            Dim added = jobs.Rows("SPR_CONFIRM_VBK_SELECT", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a).Rows.Cast(Of DataRow).Single()
+            Assert.Equal("02_3", CStr(added("KODD")).Trim())
+            Assert.Equal("2629/0000", CStr(added("REGNB")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub GasPaymentRequest172U_IsFormedWithItsMessages() ' 6.7 (the UK's counterparty, transfer row and payment as the VBK reads them)
+        Using jobs As New DocumentJobs(db)
+            Dim a = Registered(jobs, "24020001/1481/0000/1/1")
+            jobs.Insert("IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a, "@NAMEP", "Gas Supplier Ltd", "@KODS", "840", "@NAMES", "США")
+            jobs.Insert("PS_PEREVOD_INSERT", "@PEREVOD_ID", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a, "@NPP", 1, "@REGNB", "1000/0000")
+            jobs.Insert("OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a, "@DIRECTION", "1", "@D_REFER", New Date(2024, 3, 1), "@KODOP", "11100", "@VALP", "840", "@SUMP", 100D)
+            ReadBCCASSET()
+            Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+
+            jobs.Driving(Of FrmUK_Contract)(Sub() frm.Edit(),
+                Sub(card) OnCard(card, Sub()
+                                           Pick(card, "cmbU172InfoResult", "требования соблюдены")
+                                           DocumentJobs.Handler(card, "btnU172CreateRequest_Click", card, EventArgs.Empty)
+                                       End Sub), DialogResult.Yes)
+
+            Assert.StartsWith("Запрос на предоставление сведений сформирован.", jobs.Messages.Last())
+            Dim request = jobs.Rows("U172_INFO_SELECT", "@PS_ID", a).Rows.Cast(Of DataRow).Single()
+            Assert.Equal(1, CInt(request("INFO_RESULT")))
+            Dim files = jobs.Rows("U172_INFO_SELECT_BY_ID", "@NPP", request("NPP")).Rows(0)
+            Assert.Contains("<Pasport>24020001/1481/0000/1/1</Pasport>", Text.Encoding.ASCII.GetString(CType(files("ES_XML"), Byte())))
+            Assert.Contains("<Kod_Plat>11100</Kod_Plat>", Text.Encoding.ASCII.GetString(CType(files("ES_XML_DOP"), Byte())))
+            Assert.NotEmpty(CType(files("ES_PDF"), Byte()))
+        End Using
+    End Sub
+
+End Class

@@ -1,0 +1,192 @@
+' Group 16 of notes/jobs.md, the jobs Jobs16_MoreTests.vb leaves: distributing a payment over PD, the mass
+' distribution of PD over payments and the mass conversion of PS to the 181-И form, through the main window's own
+' menu handlers.
+Imports System.IO
+
+<Collection("Database")>
+Public Class Jobs16_DistributionTests
+    Private ReadOnly db As DatabaseFixture
+
+    Public Sub New(db As DatabaseFixture)
+        Me.db = db
+    End Sub
+
+    ' 16.1 Mass conversion of PS to the 181-И form (the signed-in user has network number 000): the bank's open PS
+    ' still in the 138-И form are counted, converted after the user's OK and listed in PS_CONVERT.TXT in the protocol
+    ' folder; a closed PS keeps its form. Notepad, which would show the protocol, is not on this machine.
+    <Fact>
+    Public Sub MassConversionToUk_ConvertsTheOpenPsAndListsThemInTheProtocol()
+        Dim name = "ООО «Приведение " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name,
+                            "@INN", "7701234567", "@KPP", "770101001")
+        Dim before = Rows(db.ConnectionString(), "UK_SELECT").Rows.Cast(Of DataRow).
+            Where(Function(r) r.Table.Columns.Contains("PRIZ_138") AndAlso Not IsDBNull(r("PRIZ_138"))).
+            ToDictionary(Function(r) CInt(r("PS_ID")), Function(r) r("PRIZ_138"))
+        Dim open = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", "12120001/1481/0000/1/1",
+                          "@D_PS", New Date(2012, 12, 3), "@PRIZ_138", "1")
+        Dim closed = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", "11050002/1481/0000/1/1",
+                            "@D_PS", New Date(2011, 5, 4), "@PRIZ_138", "1", "@D_CLOSE", New Date(2013, 1, 10))
+        before(open) = "1" : before(closed) = "1"
+        Dim folder = Path.Combine(Path.GetTempPath(), "PS_CONVERT_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Dim protocols = gPathProtokol
+        Dim main = MainWindow()
+        gPathProtokol = folder
+        Try
+            Using answers = New ModalAnswers() With {.Yes = True}
+                Run(main, "mnuPS_to_UK_Convert_Click")
+                Assert.True(answers.Texts.Count = 3, String.Join(" | ", answers.Texts))
+                Assert.Contains("ПС для приведения к форме Инструкции Банка России № 181-И", answers.Texts(0))
+                Assert.Contains("Массовое приведение ПС к форме Инструкции Банка России № 181-И выполнено", answers.Texts(1))
+                Assert.Contains("FileNotFoundException", answers.Texts(2))
+                Assert.Contains("Interaction.Shell", answers.Texts(2))
+            End Using
+            Assert.Equal("2", CStr(Rows(db.ConnectionString(), "UK_SELECT", "@PS_ID", open).Rows(0)("PRIZ_138")))
+            Assert.Equal("1", CStr(Rows(db.ConnectionString(), "UK_SELECT", "@PS_ID", closed).Rows(0)("PRIZ_138")))
+            Dim listed = File.ReadAllLines(Path.Combine(folder, "PS_CONVERT.TXT"), Text.Encoding.Default)
+            Dim line = listed.Single(Function(l) l.Contains("12120001/1481/0000/1/1"))
+            Assert.Contains(name, line)
+            Assert.Contains("7701234567", line)
+            Assert.Contains("03.12.2012", line)
+            Assert.DoesNotContain(listed, Function(l) l.Contains("11050002/1481/0000/1/1"))
+        Finally
+            CloseMainWindow()
+            gPathProtokol = protocols
+            Directory.Delete(folder, True)
+            ' The other tests' PS are given back the form they had.
+            For Each ps In before
+                Rows(db.ConnectionString(), "PS_UK_CONVERT", "@PS_ID", ps.Key, "@PRIZ_138", ps.Value)
+            Next
+        End Try
+    End Sub
+
+    ' 16.23 Distribution of a payment over PD: the client's payment of 500 chosen in «Распределение платежей»,
+    ' «Распределить» automatically onto both its PD (300 and 400) puts 300 onto the first and only the 200 left onto
+    ' the second; the payment is then fully distributed and the PD stand among those it went to.
+    <Fact>
+    Public Sub DistributePayment_AutomaticallyOntoPdUpToThePaymentsRemainder()
+        Dim name As String = Nothing
+        Dim ids = New Jobs16_MoreTests(db).NewContractWithPdAndPayment("Платёж", name)
+        Dim second = Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@PD_ID", "@RESIDENT_ID", ids(0), "@DOG_ID", ids(3), "@DOG_NPP", 1,
+                            "@N_GTD", "10000000/050226/0000002", "@KODD", "01_3", "@D_DOC", New Date(2026, 2, 5), "@VALK", "840", "@SUMK", 400D)
+        Dim main = MainWindow()
+        Try
+            Dim distributed As New Dictionary(Of Integer, Decimal)
+            Dim left As String = Nothing
+            Using answers = New ModalAnswers()
+                answers.Answer(Of FrmRaspOplata)(
+                    Sub(f)
+                        f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(name)
+                        f.gridOplata.CurrentCell = f.gridOplata.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("OPL_ID").Value) = ids(2)).Cells("OPL_ID")
+                        Run(f, "btnRaspPD_Click")
+                    End Sub)
+                answers.Answer(Of FrmRaspOplataSPR_CONFIRM)(
+                    Sub(f)
+                        For Each r In f.gridAutoN.Rows.Cast(Of DataGridViewRow).ToList()
+                            f.gridAutoN.ChooseRow(r.Index, True)
+                        Next
+                        Run(f, "btnAutoRasp_Click")
+                        For Each r In f.gridAuto.Rows.Cast(Of DataGridViewRow)
+                            distributed(CInt(r.Cells("A_PD_ID").Value)) = CDec(r.Cells("A_SUM_RASPR_THIS_OPLATA").Value)
+                        Next
+                        left = f.TxtRasp_SUMK_Ostatok.Text
+                    End Sub)
+                Run(main, "mnuRaspredOplata_Click")
+                Assert.True(answers.Texts.Count = 2, String.Join(" | ", answers.Texts))
+                Assert.Contains("платёж полностью распределён", answers.Texts(0))
+                Assert.Contains("успешно обработано : 2", answers.Texts(1))
+            End Using
+            Assert.Equal(300D, distributed(ids(1)))
+            Assert.Equal(200D, distributed(second))
+            Assert.Equal(0D, CDec(left))
+        Finally
+            CloseMainWindow()
+        End Try
+    End Sub
+
+    ' 16.23 Cancelling part of a payment's distribution by hand: more than the 300 distributed onto the PD is refused;
+    ' 100 is taken off, leaving 200 on the PD and 300 of the payment to distribute.
+    <Fact>
+    Public Sub DistributePayment_CancelsPartOfItsDistributionByHand()
+        Dim name As String = Nothing
+        Dim ids = New Jobs16_MoreTests(db).NewContractWithPdAndPayment("Отмена платежа", name)
+        Rows(db.ConnectionString(), "OPLATA_SPR_CONFIRM_RASPRED", "@RESIDENT_ID", ids(0), "@OPL_ID", ids(2), "@PD_ID", ids(1), "@SUMK", 300D, "@RC", 0)
+        Dim main = MainWindow()
+        Try
+            Dim kept As Decimal, left As String = Nothing
+            Using answers = New ModalAnswers()
+                answers.Answer(Of FrmRaspOplata)(
+                    Sub(f)
+                        f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(name)
+                        f.gridOplata.CurrentCell = f.gridOplata.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("OPL_ID").Value) = ids(2)).Cells("OPL_ID")
+                        Run(f, "btnRaspPD_Click")
+                    End Sub)
+                answers.Answer(Of FrmRaspOplataSPR_CONFIRM)(
+                    Sub(f)
+                        f.TxtSumCancelRasp.Text = "400,00"
+                        Run(f, "btnHandCancel_Click")
+                        f.TxtSumCancelRasp.Text = "100,00"
+                        Run(f, "btnHandCancel_Click")
+                        kept = CDec(f.gridHand.Rows.Cast(Of DataGridViewRow).Single().Cells("H_SUM_RASPR_THIS_OPLATA").Value)
+                        left = f.TxtRasp_SUMK_Ostatok.Text
+                    End Sub)
+                Run(main, "mnuRaspredOplata_Click")
+                Assert.True(answers.Texts.Count = 2, String.Join(" | ", answers.Texts))
+                Assert.Contains("не может быть больше распределённой на данный платёж суммы", answers.Texts(0))
+                Assert.Contains("Отмена распределения выполнена успешно.", answers.Texts(1))
+            End Using
+            Assert.Equal(200D, kept)
+            Assert.Equal(300D, CDec(left))
+        Finally
+            CloseMainWindow()
+        End Try
+    End Sub
+
+    ' 16.25 Mass distribution of PD over payments for one client: each kind checked (export of goods, import of
+    ' services, the others cleared) is distributed by its own procedure, in the form's order, and reported finished;
+    ' the kinds left unchecked are not run. (Which PD go onto which payments is the database's rule, not the program's.)
+    <Fact>
+    Public Sub MassDistribution_RunsEachCheckedKindForTheClient()
+        Dim name As String = Nothing
+        Call New Jobs16_MoreTests(db).NewContractWithPdAndPayment("Массовое", name)
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers()
+                answers.Answer(Of FrmRaspredAll)(
+                    Sub(f)
+                        f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(name)
+                        Run(f, "btnClear_Click")
+                        f.ChkImport_Usl.Checked = True
+                        f.ChkExport_Tov.Checked = True
+                        Run(f, "btnRun_Click")
+                        Assert.True(f.BtnRun.Enabled)
+                    End Sub)
+                Run(main, "mnuRaspredAll_Click")
+                Assert.Equal({"Массовое распределение ПД на Платежи: Распределение ПД на Платежи (Экспорт товаров) завершено. OK",
+                              "Массовое распределение ПД на Платежи: Распределение ПД на Платежи (Импорт услуг) завершено. OK"}, answers.Texts)
+            End Using
+        Finally
+            CloseMainWindow()
+        End Try
+    End Sub
+
+    ' 16.25 With no kind of information checked the mass distribution asks for one and runs nothing.
+    <Fact>
+    Public Sub MassDistribution_WithoutAKindAsksForOne()
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers()
+                answers.Answer(Of FrmRaspredAll)(
+                    Sub(f)
+                        Run(f, "btnClear_Click")
+                        Run(f, "btnRun_Click")
+                    End Sub)
+                Run(main, "mnuRaspredAll_Click")
+                Assert.True(answers.Texts.Count = 1, String.Join(" | ", answers.Texts))
+                Assert.Contains("Выберите тип информации для распределения.", answers.Texts(0))
+            End Using
+        Finally
+            CloseMainWindow()
+        End Try
+    End Sub
+End Class
