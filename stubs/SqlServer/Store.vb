@@ -847,10 +847,6 @@ Public Class SqlStore
         Dim res As New CallResult()
         Dim row As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
         Dim text = Function(e As Xml.Linq.XElement, tag As String) If(e Is Nothing OrElse e.Element(tag) Is Nothing, "", e.Element(tag).Value.Trim())
-        Dim day = Function(v As String) As Object
-                      Dim d As Date
-                      Return If(Date.TryParseExact(v, "dd'/'MM'/'yyyy", CultureInfo.InvariantCulture, DateTimeStyles.None, d), CObj(d), DBNull.Value)
-                  End Function
         Dim contract = name.Contains("_CONTRACT_")
         Dim details As New List(Of Tuple(Of String, Dictionary(Of String, Object)))
         Try
@@ -861,10 +857,10 @@ Public Class SqlStore
             row("BANK_ID") = passed("BANK_ID") : row("FILE_NAME") = passed("FILENAME") : row("FILE_SIZE") = passed("FILESIZE")
             row("DATE_LOAD") = Now : row("ACT") = If(name.Contains("_181_"), "181-И", "138-И") : row("IS_CONTRACT") = If(contract, 1, 0)
             row("DATE_MOVE_TO_BCC") = DBNull.Value
-            row("PASPORT") = text(header, "Pasport") : row("DATE") = day(text(header, "Date")) : row("BANK") = text(header, "Bank")
+            row("PASPORT") = text(header, "Pasport") : row("BANK") = text(header, "Bank")
             row("RESIDENT") = text(r1, "Resident") : row("REG_NUM") = text(r1, "RegNum")
             row("INN") = If(inn.Contains("/"), inn.Remove(inn.IndexOf("/"c)), inn) : row("KPP") = If(inn.Contains("/"), inn.Substring(inn.IndexOf("/"c) + 1), "")
-            row("D_CLOSE") = day(text(last, If(contract, "D113", "D121"))) : row("O_CLOSE") = text(last, If(contract, "D114", "D122"))
+            row("D_CLOSE") = XmlDay(text(last, If(contract, "D113", "D121"))) : row("O_CLOSE") = text(last, If(contract, "D114", "D122"))
             ' The staging row keeps the VBK's values as written (dates dd/mm/yyyy), as the review forms read them.
             row("DATE") = text(header, "Date") : row("INN_INN") = row("INN") : row("INN_KPP") = row("KPP") : row("REG_DATE") = text(r1, "RegDate")
             For Each tag In {"Subject", "Rajon", "Gorod", "NPunkt", "Ulica", "Dom", "Korpus", "Ofis", "Pasport0"}
