@@ -192,6 +192,7 @@ Public Class SqlStore
                         current("ES_NO_FOR_DAY") = 1 + t.Rows.Where(Function(r) Not TypeOf Cell(r, "ES_D_CREATE") Is DBNull AndAlso TdsType.ToDate(Cell(r, "ES_D_CREATE")).Date = day).Count()
                     End If
                     AddRow(tableName, t, current)
+                    If name = "UK_INSERT" AndAlso passed.ContainsKey("D_OFORM_PEREVOD") Then CurrentRegistration(current, passed)
                 Case "DEF"
                     ' *_DEF_NPP: the next number (NPP) after the highest of the rows matching the passed client.
                     Dim last = t.Rows.Where(Function(r) Matches(r, passed, t)).Select(Function(r) Normal(Cell(r, "NPP"))).
@@ -209,6 +210,7 @@ Public Class SqlStore
                                 For Each kv In passed
                                     If Not IsStatus(kv.Key) AndAlso Not kv.Key.Equals("UID", StringComparison.OrdinalIgnoreCase) Then r(kv.Key) = kv.Value : AddColumn(t, kv.Key)
                                 Next
+                                If name = "UK_UPDATE" AndAlso passed.ContainsKey("D_OFORM_PEREVOD") Then CurrentRegistration(r, passed)
                             Case "DELETE"
                                 t.Rows.Remove(r)
                             Case "CLOSE"
@@ -1000,6 +1002,25 @@ Public Class SqlStore
     End Function
 
     ''' <summary>The registration number (REGNB) of the bank @BANK_ID.</summary>
+    ''' <summary>UK_INSERT / UK_UPDATE from the UK cards: the dates and basis passed are those of the card's last transfer
+    ''' row, this bank's registration record, which the cards send to no UK_PEREVOD_INSERT. They are the UK's last row in
+    ''' PS_PEREVOD (made, with this bank's number, when it has none), where the VBK's section I, table 3 reads it.</summary>
+    Private Sub CurrentRegistration(uk As Dictionary(Of String, Object), passed As Dictionary(Of String, Object))
+        Dim transfers As Table = Nothing
+        If Not tables.TryGetValue("PS_PEREVOD", transfers) Then transfers = New Table()
+        Dim last = transfers.Rows.LastOrDefault(Function(x) Normal(Cell(x, "PS_ID")) = Normal(Cell(uk, "PS_ID")))
+        If last Is Nothing Then
+            last = New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {
+                {"PEREVOD_ID", 1 + transfers.Rows.Select(Function(x) Cell(x, "PEREVOD_ID")).Where(Function(v) Not TypeOf v Is DBNull).Select(Function(v) CInt(v)).DefaultIfEmpty(0).Max()},
+                {"BANK_ID", Cell(uk, "BANK_ID")}, {"RESIDENT_ID", Cell(uk, "RESIDENT_ID")}, {"PS_ID", Cell(uk, "PS_ID")}, {"NPP", 1}, {"REGNB", BankRegNumber(Cell(uk, "BANK_ID"))}}
+            AddRow("PS_PEREVOD", transfers, last)
+        End If
+        For Each c In {"D_OFORM_PEREVOD", "D_CLOSE", "O_CLOSE"}
+            If passed.ContainsKey(c) Then last(c) = passed(c) : AddColumn(transfers, c)
+        Next
+        Save()
+    End Sub
+
     Private Function BankRegNumber(bank As Object) As Object
         Dim banks As Table = Nothing
         If Not tables.TryGetValue("BANKS", banks) Then Return DBNull.Value

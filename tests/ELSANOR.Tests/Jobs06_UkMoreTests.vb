@@ -90,7 +90,7 @@ Public Class Jobs06_UkMoreTests
     ''' kind of contract (the number is generated), the client's sign, the contract, and (when given) the way and date the
     ''' documents came, then presses «Добавить». Returns the contract's DOG_ID; seen(card) looks at the card before it closes.
     ''' </summary>
-    Private Shared Function AddingTradeContract(jobs As DocumentJobs, documentsGiven As Boolean, Optional seen As System.Action(Of Form) = Nothing) As Integer
+    Friend Shared Function AddingTradeContract(jobs As DocumentJobs, documentsGiven As Boolean, Optional seen As System.Action(Of Form) = Nothing) As Integer
         jobs.Rows("RESIDENTS_UPDATE", "@RESIDENT_ID", jobs.ResidentID, "@TYPE", "U", "@DGR", New Date(2010, 1, 15), "@OGRN", "1027700000001", "@INN", "7700000001", "@KPP", "770001001")
         Dim partner = jobs.Insert("IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", jobs.ResidentID, "@NAMEP", "Lieferant GmbH", "@KODS", "276", "@TYPE", "1", "@NAME_TYPE", "Юридическое лицо")
         Dim dog = jobs.Insert("DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", jobs.ResidentID, "@DOG_NPP", 1, "@LAST_DOG_NPP", 1, "@IS_CONTRACT", 1,
