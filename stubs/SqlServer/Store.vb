@@ -142,6 +142,13 @@ Public Class SqlStore
             Next
             ' The kinds of contracts are read by type (VK.Vid_KontrRead): 0 all, 1 contracts, 2 credit agreements.
             If name = "VID_KONTR_SELECT" AndAlso passed.ContainsKey("TYPE") AndAlso Normal(passed("TYPE")) = "0" Then passed.Remove("TYPE")
+            ' UK_PERIODIC_GROUPS_DELETE: a UK's editors send its earlier registration records again in full, so all but its
+            ' current (last) one are cleared first.
+            If name = "UK_PERIODIC_GROUPS_DELETE" AndAlso passed.ContainsKey("PS_ID") AndAlso tables.ContainsKey("PS_PEREVOD") Then
+                Dim own = tables("PS_PEREVOD").Rows.Where(Function(x) Normal(Cell(x, "PS_ID")) = Normal(passed("PS_ID"))).ToList()
+                tables("PS_PEREVOD").Rows.RemoveAll(Function(x) own.IndexOf(x) >= 0 AndAlso own.IndexOf(x) < own.Count - 1)
+                Save()
+            End If
             Dim key As String = Nothing
             If tableName <> "" Then keys.TryGetValue(tableName, key)
             ' A change whose line names its own key (a receipt finds its archive by file name) looks the row up by it.
@@ -193,6 +200,11 @@ Public Class SqlStore
                     End If
                     AddRow(tableName, t, current)
                     If name = "UK_INSERT" AndAlso passed.ContainsKey("D_OFORM_PEREVOD") Then CurrentRegistration(current, passed)
+                    ' An earlier record (UK_PEREVOD_INSERT) goes before the UK's current one, which stays its last.
+                    If name = "UK_PEREVOD_INSERT" Then
+                        Dim own = t.Rows.Where(Function(x) Normal(Cell(x, "PS_ID")) = Normal(Cell(current, "PS_ID"))).ToList()
+                        If own.Count > 1 Then t.Rows.Remove(own(own.Count - 2)) : t.Rows.Add(own(own.Count - 2)) : own(own.Count - 2)("NPP") = own.Count : Save()
+                    End If
                 Case "DEF"
                     ' *_DEF_NPP: the next number (NPP) after the highest of the rows matching the passed client.
                     Dim last = t.Rows.Where(Function(r) Matches(r, passed, t)).Select(Function(r) Normal(Cell(r, "NPP"))).
@@ -1001,9 +1013,8 @@ Public Class SqlStore
         Return res
     End Function
 
-    ''' <summary>The registration number (REGNB) of the bank @BANK_ID.</summary>
-    ''' <summary>UK_INSERT / UK_UPDATE from the UK cards: the dates and basis passed are those of the card's last transfer
-    ''' row, this bank's registration record, which the cards send to no UK_PEREVOD_INSERT. They are the UK's last row in
+    ''' <summary>UK_INSERT / UK_UPDATE from the UK cards and the UK import: the dates and basis passed are those of the last
+    ''' transfer row, this bank's registration record, which they send to no UK_PEREVOD_INSERT. They are the UK's last row in
     ''' PS_PEREVOD (made, with this bank's number, when it has none), where the VBK's section I, table 3 reads it.</summary>
     Private Sub CurrentRegistration(uk As Dictionary(Of String, Object), passed As Dictionary(Of String, Object))
         Dim transfers As Table = Nothing
@@ -1021,6 +1032,7 @@ Public Class SqlStore
         Save()
     End Sub
 
+    ''' <summary>The registration number (REGNB) of the bank @BANK_ID.</summary>
     Private Function BankRegNumber(bank As Object) As Object
         Dim banks As Table = Nothing
         If Not tables.TryGetValue("BANKS", banks) Then Return DBNull.Value
