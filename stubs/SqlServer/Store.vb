@@ -310,7 +310,11 @@ Public Class SqlStore
             Case "SUMK_RASP", "SUMK_RASP_PD"
                 Return Distributed(r)
             Case "SUMK_OSTATOK"
-                Return Amount(Cell(r, "SUMK")) - Distributed(r)
+                Return Remainder(r)
+            Case "SUMK_RASP_VOZV"
+                Return Refunded(r)
+            Case "SUMK_RASP_ALL"
+                Return Distributed(r) + Refunded(r)
             Case "KOL_DAY"
                 Dim d = Cell(r, "D_END")
                 Return If(TypeOf d Is Date, CInt((DirectCast(d, Date).Date - Today).TotalDays), 0)
@@ -440,6 +444,8 @@ Public Class SqlStore
             Case "CANCEL_RASPRED"
                 links.Rows.RemoveAll(Function(r) same(r, "RESIDENT_ID"))
                 Save()
+            Case "OPLATA_OPLATA_RASPRED", "OPLATA_OPLATA_CANCEL_RASPRED", "OPLATA_SELECT_RASPRED_VOZV", "OPLATA_SELECT_NOTRASPRED_VOZV"
+                Return RaspredVozv(name, passed)
             Case "OPLATA_SELECT_RASPRED", "OPLATA_SELECT_NOTRASPRED", "SPR_CONFIRM_SELECT_RASPRED", "SPR_CONFIRM_SELECT_NOTRASPRED"
                 Dim onPayments = name.StartsWith("OPLATA")
                 Dim own = If(onPayments, "OPL_ID", "PD_ID"), other = If(onPayments, "PD_ID", "OPL_ID")
@@ -447,15 +453,15 @@ Public Class SqlStore
                 If Not tables.TryGetValue(If(onPayments, "OPLATA", "SPR_CONFIRM"), docs) Then docs = New Table()
                 Dim here = Function(r As Dictionary(Of String, Object)) links.Rows.Where(Function(l) Normal(Cell(l, own)) = Normal(Cell(r, own)) AndAlso same(l, other)).Sum(Function(l) Amount(l("SUMK")))
                 Dim picked = If(name.Contains("NOTRASPRED"),
-                                docs.Rows.Where(Function(r) same(r, "RESIDENT_ID") AndAlso Amount(Cell(r, "SUMK")) - Distributed(r) > 0),
+                                docs.Rows.Where(Function(r) same(r, "RESIDENT_ID") AndAlso Remainder(r) > 0),
                                 docs.Rows.Where(Function(r) here(r) > 0))
                 Dim rs As New ResultSet()
                 rs.Columns.AddRange(procs(name).Sets(0))
                 For Each r In picked
                     rs.Rows.Add(rs.Columns.Select(Function(c)
                                                       If c.StartsWith("SUM_RASPR_THIS") Then Return CObj(here(r))
-                                                      If c = "SUM_RASPR_ALL" OrElse c = "SUM_RASPR" Then Return Distributed(r)
-                                                      If c = "SUM_OST" Then Return Amount(Cell(r, "SUMK")) - Distributed(r)
+                                                      If c = "SUM_RASPR_ALL" OrElse c = "SUM_RASPR" Then Return Distributed(r) + Refunded(r)
+                                                      If c = "SUM_OST" Then Return Remainder(r)
                                                       If c.EndsWith("_DOG_ID") Then Return Cell(r, "DOG_ID")
                                                       Return Cell(r, c)
                                                   End Function).ToArray())
@@ -465,6 +471,69 @@ Public Class SqlStore
                 Return res
         End Select
         Return Nothing
+    End Function
+
+    ''' <summary>The distribution of a refund over payments, kept as links (table RASPRED_VOZV: RESIDENT_ID, OPL_ID the
+    ''' refund, OPL_ID2 the payment, SUMK). OPLATA_OPLATA_RASPRED adds a link, OPLATA_OPLATA_CANCEL_RASPRED takes its sum
+    ''' off the links of the refund and payment; both answer RC = 0. OPLATA_SELECT_RASPRED_VOZV lists the payments the
+    ''' refund went to, OPLATA_SELECT_NOTRASPRED_VOZV the client's other payments with a remainder.</summary>
+    Private Function RaspredVozv(name As String, passed As Dictionary(Of String, Object)) As CallResult
+        Dim links As Table = Nothing
+        If Not tables.TryGetValue("RASPRED_VOZV", links) Then links = New Table()
+        Dim refund = Normal(If(passed.ContainsKey("OPL_ID"), passed("OPL_ID"), DBNull.Value))
+        Dim res As New CallResult()
+        Dim rs As New ResultSet()
+        rs.Columns.AddRange(procs(name).Sets(0))
+        res.Sets.Add(rs)
+        Select Case name
+            Case "OPLATA_OPLATA_RASPRED"
+                Dim link As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+                For Each c In {"RESIDENT_ID", "OPL_ID", "OPL_ID2", "SUMK"}
+                    link(c) = If(passed.ContainsKey(c), passed(c), DBNull.Value)
+                Next
+                AddRow("RASPRED_VOZV", links, link)
+                rs.Rows.Add({CObj(0)})
+            Case "OPLATA_OPLATA_CANCEL_RASPRED"
+                Dim left = Amount(If(passed.ContainsKey("SUMK"), passed("SUMK"), DBNull.Value))
+                For Each link In links.Rows.Where(Function(r) Normal(Cell(r, "OPL_ID")) = refund AndAlso Normal(Cell(r, "OPL_ID2")) = Normal(passed("OPL_ID2"))).ToList()
+                    Dim taken = Math.Min(left, Amount(link("SUMK")))
+                    link("SUMK") = Amount(link("SUMK")) - taken
+                    left -= taken
+                    If Amount(link("SUMK")) <= 0 Then links.Rows.Remove(link)
+                Next
+                Save()
+                rs.Rows.Add({CObj(0)})
+            Case Else
+                Dim docs As Table = Nothing
+                If Not tables.TryGetValue("OPLATA", docs) Then docs = New Table()
+                Dim here = Function(r As Dictionary(Of String, Object)) links.Rows.Where(Function(l) Normal(Cell(l, "OPL_ID")) = refund AndAlso Normal(Cell(l, "OPL_ID2")) = Normal(Cell(r, "OPL_ID"))).Sum(Function(l) Amount(l("SUMK")))
+                Dim picked = If(name.Contains("NOTRASPRED"),
+                                docs.Rows.Where(Function(r) Normal(Cell(r, "RESIDENT_ID")) = Normal(passed("RESIDENT_ID")) AndAlso Normal(Cell(r, "OPL_ID")) <> refund AndAlso Remainder(r) > 0),
+                                docs.Rows.Where(Function(r) here(r) > 0))
+                For Each r In picked
+                    rs.Rows.Add(rs.Columns.Select(Function(c)
+                                                      If c = "SUM_RASPR_THIS_VOZV" Then Return CObj(here(r))
+                                                      If c = "SUM_RASPR_ALL" Then Return Distributed(r) + Refunded(r)
+                                                      If c = "SUM_OST" Then Return Remainder(r)
+                                                      If c = "OPL_DOG_ID" Then Return Cell(r, "DOG_ID")
+                                                      Return Cell(r, c)
+                                                  End Function).ToArray())
+                Next
+        End Select
+        Return res
+    End Function
+
+    ''' <summary>The sum of a payment distributed onto refunds or of a refund onto payments (0 for a PD).</summary>
+    Private Function Refunded(r As Dictionary(Of String, Object)) As Decimal
+        Dim links As Table = Nothing
+        If Not r.ContainsKey("OPL_ID") OrElse Not tables.TryGetValue("RASPRED_VOZV", links) Then Return 0
+        Dim own = Normal(Cell(r, "OPL_ID"))
+        Return links.Rows.Where(Function(l) Normal(Cell(l, "OPL_ID")) = own OrElse Normal(Cell(l, "OPL_ID2")) = own).Sum(Function(l) Amount(l("SUMK")))
+    End Function
+
+    ''' <summary>What is left of a payment or PD: its sum less what went onto PD, payments or refunds.</summary>
+    Private Function Remainder(r As Dictionary(Of String, Object)) As Decimal
+        Return Amount(Cell(r, "SUMK")) - Distributed(r) - Refunded(r)
     End Function
 
     ''' <summary>The sum distributed of a payment (a row with OPL_ID) or a PD.</summary>
