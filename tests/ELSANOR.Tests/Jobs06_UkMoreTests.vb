@@ -9,18 +9,18 @@ Public Class Jobs06_UkMoreTests
     End Sub
 
     ''' <summary>The client typed a legal entity, as the client card saves it; a registered contract of it (PRIZ_138 "2" the 181-И form, "" a passport of 117-И).</summary>
-    Private Shared Function Registered(jobs As DocumentJobs, nPS As String, Optional isContract As Integer = 1, Optional priz138 As String = "2") As Integer
+    Friend Shared Function Registered(jobs As DocumentJobs, nPS As String, Optional isContract As Integer = 1, Optional priz138 As String = "2") As Integer
         jobs.Rows("RESIDENTS_UPDATE", "@RESIDENT_ID", jobs.ResidentID, "@TYPE", "U", "@DGR", New Date(2010, 1, 15))
         Return jobs.Insert("UK_INSERT", "@PS_ID", "@RESIDENT_ID", jobs.ResidentID, "@N_PS", nPS, "@D_PS", New Date(2024, 2, 1),
                            "@PRIZ_138", priz138, "@IS_CONTRACT", isContract, "@NAMEB_OFORM", "АО «Банк»", "@NAMER", "ООО «Документы»", "@OGRN", "1027700000001", "@INN", "7700000001", "@KPP", "770001001", "@DOG_ID", 1, "@DOG_NPP", 1, "@DGR", New Date(2010, 1, 15), "@F2_R3_G10___F2_R3_1_G9", "1")
     End Function
 
-    Private Shared Function Field(frm As Form, name As String) As Control
+    Friend Shared Function Field(frm As Form, name As String) As Control
         Return CType(frm.GetType().GetProperty(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(frm), Control)
     End Function
 
     ''' <summary>A step of the user on the open card, once its own message boxes (while it loads) are answered; then the card closed.</summary>
-    Private Shared Sub OnCard(card As Form, work As System.Action)
+    Friend Shared Sub OnCard(card As Form, work As System.Action)
         Dim later As New Timer With {.Interval = 100}
         AddHandler later.Tick,
             Sub()
@@ -72,7 +72,7 @@ Public Class Jobs06_UkMoreTests
     End Sub
 
     ''' <summary>A dialog of type T the program opens, handled once by the user's step.</summary>
-    Private Shared Sub WhenOpen(Of T As Form)(work As System.Action(Of T))
+    Friend Shared Sub WhenOpen(Of T As Form)(work As System.Action(Of T))
         Dim watch As New Timer With {.Interval = 100}
         AddHandler watch.Tick,
             Sub()
