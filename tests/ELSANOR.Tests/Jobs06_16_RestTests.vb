@@ -88,4 +88,32 @@ Public Class Jobs06_16_RestTests
             Assert.Equal(Common.gBaseDate.Date, CDate(added("D_PS_MOD")).Date)
         End Using
     End Sub
+    ' 6.7 Deleting a 172-У request from the UK card: on the tab «172-У» the user deletes the request after the warning;
+    ' the request is gone from the card and the database, the request of the client's other UK stays.
+    <Fact>
+    Public Sub GasPaymentRequest172U_IsDeletedFromTheCard()
+        Using jobs As New DocumentJobs(db)
+            Dim a = Jobs06_UkMoreTests.Registered(jobs, "24030001/1481/0000/1/1")
+            Dim other = Jobs06_UkMoreTests.Registered(jobs, "24030002/1481/0000/1/1")
+            Dim request = jobs.Insert("U172_INFO_INSERT", "@NPP", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a, "@INFO_DATE", New Date(2024, 3, 1), "@INFO_RESULT", 1)
+            Dim kept = jobs.Insert("U172_INFO_INSERT", "@NPP", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", other, "@INFO_DATE", New Date(2024, 3, 1), "@INFO_RESULT", 1)
+            Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+            frm.Table.CurrentCell = frm.Table.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PS_ID").Value) = a).Cells("PS_ID")
+            Dim left = -1
+
+            jobs.Driving(Of FrmUK_Contract)(Sub() frm.Edit(),
+                Sub(card) Jobs06_UkMoreTests.OnCard(card, Sub()
+                                                              CType(Jobs06_UkMoreTests.Field(card, "cmbVBKSection"), ComboBox).SelectedValue = "172U"
+                                                              Dim grid = CType(Jobs06_UkMoreTests.Field(card, "gridU172Info"), DataGridView)
+                                                              grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("NPP").Value) = request).Cells("NPP")
+                                                              DocumentJobs.Handler(card, "mnuRequestDelete_Click", card, EventArgs.Empty)
+                                                              left = grid.RowCount
+                                                          End Sub), DialogResult.Yes)
+
+            Assert.Equal("Запрос на предоставление сведений удален.", jobs.Messages.Last())
+            Assert.Equal(0, left)
+            Assert.Empty(jobs.Rows("U172_INFO_SELECT", "@PS_ID", a).Rows)
+            Assert.Equal(kept, CInt(jobs.Rows("U172_INFO_SELECT", "@PS_ID", other).Rows.Cast(Of DataRow).Single()("NPP")))
+        End Using
+    End Sub
 End Class
