@@ -143,10 +143,15 @@ Public Class SqlStore
             ' The kinds of contracts are read by type (VK.Vid_KontrRead): 0 all, 1 contracts, 2 credit agreements.
             If name = "VID_KONTR_SELECT" AndAlso passed.ContainsKey("TYPE") AndAlso Normal(passed("TYPE")) = "0" Then passed.Remove("TYPE")
             ' UK_PERIODIC_GROUPS_DELETE: a UK's editors send its earlier registration records again in full, so all but its
-            ' current (last) one are cleared first.
-            If name = "UK_PERIODIC_GROUPS_DELETE" AndAlso passed.ContainsKey("PS_ID") AndAlso tables.ContainsKey("PS_PEREVOD") Then
-                Dim own = tables("PS_PEREVOD").Rows.Where(Function(x) Normal(Cell(x, "PS_ID")) = Normal(passed("PS_ID"))).ToList()
-                tables("PS_PEREVOD").Rows.RemoveAll(Function(x) own.IndexOf(x) >= 0 AndAlso own.IndexOf(x) < own.Count - 1)
+            ' current (last) one are cleared first; so are a credit UK's tranches, repayments and loans.
+            If name = "UK_PERIODIC_GROUPS_DELETE" AndAlso passed.ContainsKey("PS_ID") Then
+                If tables.ContainsKey("PS_PEREVOD") Then
+                    Dim own = tables("PS_PEREVOD").Rows.Where(Function(x) Normal(Cell(x, "PS_ID")) = Normal(passed("PS_ID"))).ToList()
+                    tables("PS_PEREVOD").Rows.RemoveAll(Function(x) own.IndexOf(x) >= 0 AndAlso own.IndexOf(x) < own.Count - 1)
+                End If
+                For Each g In {"UK_TRANSH", "UK_GRAF_VOZV", "UK_ZAIM"}
+                    If tables.ContainsKey(g) Then tables(g).Rows.RemoveAll(Function(x) Normal(Cell(x, "PS_ID")) = Normal(passed("PS_ID")))
+                Next
                 Save()
             End If
             Dim key As String = Nothing
