@@ -130,9 +130,6 @@ Public Class SqlStore
             Dim verb = sv.Item2
             ' PS_UK_CONVERT brings a passport to the form of 181-И or back: its row takes the passed PRIZ_138.
             If name = "PS_UK_CONVERT" Then tableName = "PS" : verb = "UPDATE"
-            ' *_DEF_NPP (and *_DEF_NPP_BY_...): the next number among the rows of the entity before it.
-            Dim numberAt = name.IndexOf("_DEF_NPP", StringComparison.OrdinalIgnoreCase)
-            If numberAt > 0 Then tableName = name.Substring(0, numberAt) : verb = "DEF"
             ' A name without a verb whose line names a table (the schema queries) reads that table; naming its key
             ' too, it updates the key's row (PS_D_REC_SEND_FTS).
             If verb = "" AndAlso info.Table <> "" Then verb = If(info.Key <> "", "UPDATE", "SELECT")
@@ -210,14 +207,6 @@ Public Class SqlStore
                         Dim own = t.Rows.Where(Function(x) Normal(Cell(x, "PS_ID")) = Normal(Cell(current, "PS_ID"))).ToList()
                         If own.Count > 1 Then t.Rows.Remove(own(own.Count - 2)) : t.Rows.Add(own(own.Count - 2)) : own(own.Count - 2)("NPP") = own.Count : Save()
                     End If
-                Case "DEF"
-                    ' *_DEF_NPP: the next number (NPP) after the highest of the rows matching the passed client.
-                    Dim last = t.Rows.Where(Function(r) Matches(r, passed, t)).Select(Function(r) Normal(Cell(r, "NPP"))).
-                        Select(Function(v) If(Decimal.TryParse(v, NumberStyles.Float, CultureInfo.InvariantCulture, Nothing), Decimal.Parse(v, CultureInfo.InvariantCulture), 0D)).DefaultIfEmpty(0D).Max()
-                    Dim rs As New ResultSet()
-                    rs.Columns.Add("NPP")
-                    rs.Rows.Add(New Object() {CInt(Math.Floor(last)) + 1})
-                    res.Sets.Add(rs)
                 Case "UPDATE", "SET", "DELETE", "CLOSE", "AUTHORISE"
                     Dim rows = t.Rows.Where(Function(r) IsKeyRow(r, passed, key)).ToList()
                     For Each r In rows
@@ -270,7 +259,7 @@ Public Class SqlStore
             End If
 
             ' Every other result set, and every set of the other verbs, is one row of the status answer.
-            Dim firstExtra = If(verb = "SELECT" OrElse verb = "SEL" OrElse verb = "DEF", 1, 0)
+            Dim firstExtra = If(verb = "SELECT" OrElse verb = "SEL", 1, 0)
             For s = firstExtra To info.Sets.Count - 1
                 Dim cols = If(info.Sets(s).Count > 0, info.Sets(s), New List(Of String) From {"RC"})
                 Dim rs As New ResultSet()
@@ -452,14 +441,7 @@ Public Class SqlStore
                 Next
                 AddRow("RASPRED", links, link)
             Case "OPLATA_SPR_CONFIRM_CANCEL_RASPRED"
-                Dim left = Amount(If(passed.ContainsKey("SUMK"), passed("SUMK"), DBNull.Value))
-                For Each link In links.Rows.Where(Function(r) same(r, "OPL_ID") AndAlso same(r, "PD_ID")).ToList()
-                    Dim taken = Math.Min(left, Amount(link("SUMK")))
-                    link("SUMK") = Amount(link("SUMK")) - taken
-                    left -= taken
-                    If Amount(link("SUMK")) <= 0 Then links.Rows.Remove(link)
-                Next
-                Save()
+                TakeOff(links, links.Rows.Where(Function(r) same(r, "OPL_ID") AndAlso same(r, "PD_ID")).ToList(), If(passed.ContainsKey("SUMK"), passed("SUMK"), DBNull.Value))
             Case "CANCEL_RASPRED"
                 links.Rows.RemoveAll(Function(r) same(r, "RESIDENT_ID"))
                 Save()
@@ -513,14 +495,7 @@ Public Class SqlStore
                 AddRow("RASPRED_VOZV", links, link)
                 rs.Rows.Add({CObj(0)})
             Case "OPLATA_OPLATA_CANCEL_RASPRED"
-                Dim left = Amount(If(passed.ContainsKey("SUMK"), passed("SUMK"), DBNull.Value))
-                For Each link In links.Rows.Where(Function(r) Normal(Cell(r, "OPL_ID")) = refund AndAlso Normal(Cell(r, "OPL_ID2")) = Normal(passed("OPL_ID2"))).ToList()
-                    Dim taken = Math.Min(left, Amount(link("SUMK")))
-                    link("SUMK") = Amount(link("SUMK")) - taken
-                    left -= taken
-                    If Amount(link("SUMK")) <= 0 Then links.Rows.Remove(link)
-                Next
-                Save()
+                TakeOff(links, links.Rows.Where(Function(r) Normal(Cell(r, "OPL_ID")) = refund AndAlso Normal(Cell(r, "OPL_ID2")) = Normal(passed("OPL_ID2"))).ToList(), If(passed.ContainsKey("SUMK"), passed("SUMK"), DBNull.Value))
                 rs.Rows.Add({CObj(0)})
             Case Else
                 Dim docs As Table = Nothing
@@ -563,6 +538,33 @@ Public Class SqlStore
         Return links.Rows.Where(Function(l) Normal(Cell(l, own)) = Normal(Cell(r, own))).Sum(Function(l) Amount(l("SUMK")))
     End Function
 
+    ''' <summary>The status answer of a change: one row of RC.</summary>
+    Private Shared Function StatusAnswer(rc As Integer) As CallResult
+        Dim res As New CallResult()
+        Dim rs As New ResultSet()
+        rs.Columns.Add("RC")
+        rs.Rows.Add(New Object() {rc})
+        res.Sets.Add(rs)
+        Return res
+    End Function
+
+    ''' <summary>The next number of a key column: one more than the highest of the table's rows (1 for none).</summary>
+    Private Shared Function NextId(t As Table, column As String) As Integer
+        Return 1 + t.Rows.Select(Function(r) Cell(r, column)).Where(Function(v) Not TypeOf v Is DBNull).Select(Function(v) CInt(v)).DefaultIfEmpty(0).Max()
+    End Function
+
+    ''' <summary>A cancelled part of a distribution: @SUMK taken off the given links in turn, a link left with nothing dropped.</summary>
+    Private Sub TakeOff(links As Table, rows As List(Of Dictionary(Of String, Object)), sum As Object)
+        Dim left = Amount(sum)
+        For Each link In rows
+            Dim taken = Math.Min(left, Amount(link("SUMK")))
+            link("SUMK") = Amount(link("SUMK")) - taken
+            left -= taken
+            If Amount(link("SUMK")) <= 0 Then links.Rows.Remove(link)
+        Next
+        Save()
+    End Sub
+
     Private Shared Function Amount(v As Object) As Decimal
         If v Is Nothing OrElse IsDBNull(v) Then Return 0
         Return Decimal.Parse(TdsType.ToText(v), NumberStyles.Float, CultureInfo.InvariantCulture)
@@ -584,12 +586,7 @@ Public Class SqlStore
             AddColumn(t, "PR_CLOSE")
         Next
         Save()
-        Dim res As New CallResult()
-        Dim rs As New ResultSet()
-        rs.Columns.Add("RC")
-        rs.Rows.Add(New Object() {0})
-        res.Sets.Add(rs)
-        Return res
+        Return StatusAnswer(0)
     End Function
 
     ''' <summary>*_SAVE_VALUE (the settings tables TUNER_0409XXX, TUNER_PS_BY_DATE): the row of the passed ids, UID and
@@ -616,12 +613,7 @@ Public Class SqlStore
             Next
             Save()
         End If
-        Dim res As New CallResult()
-        Dim rs As New ResultSet()
-        rs.Columns.Add("RC")
-        rs.Rows.Add(New Object() {0})
-        res.Sets.Add(rs)
-        Return res
+        Return StatusAnswer(0)
     End Function
 
     ''' <summary>RESIDENTS_MOVE_REKVIZIT_TO_UK: the client's requisites copied into its UK (PS) open for editing, with
@@ -643,11 +635,7 @@ Public Class SqlStore
             Next
             Save()
         End If
-        Dim res As New CallResult()
-        Dim rs As New ResultSet()
-        rs.Columns.Add("RC")
-        rs.Rows.Add(New Object() {0})
-        res.Sets.Add(rs)
+        Dim res = StatusAnswer(0)
         res.Outputs("UCOUNT") = count
         Return res
     End Function
@@ -730,12 +718,7 @@ Public Class SqlStore
             Next
         Next
         Save()
-        Dim res As New CallResult()
-        Dim rs As New ResultSet()
-        rs.Columns.Add("RC")
-        rs.Rows.Add(New Object() {0})
-        res.Sets.Add(rs)
-        Return res
+        Return StatusAnswer(0)
     End Function
 
     ''' <summary>The tables handed to the client programme (ВК УВЭД), in the order of the result sets of EXPORT_TO_SELNEZO.</summary>
@@ -861,7 +844,6 @@ Public Class SqlStore
         Return res
     End Function
 
-    ''' <summary>PS_SELECT_DOUBLE: the registered contracts (no D_CLOSE) whose number another registered contract has too.</summary>
     ''' <summary>MAKE_N_PS: the first part of a new unique number, the year and month of @BASE_DATE (YYMM) and the next
     ''' four-digit number after the numbers of that month.</summary>
     Private Function NewContractNumber(args As List(Of SqlArg)) As CallResult
@@ -879,6 +861,7 @@ Public Class SqlStore
         Return res
     End Function
 
+    ''' <summary>PS_SELECT_DOUBLE: the registered contracts (no D_CLOSE) whose number another registered contract has too.</summary>
     Private Function DoubleContracts() As CallResult
         Dim t As Table = Nothing
         If Not tables.TryGetValue("PS", t) Then t = New Table()
@@ -977,7 +960,7 @@ Public Class SqlStore
         End Try
         Dim t As Table = Nothing
         If Not tables.TryGetValue("XML_VBK", t) Then t = New Table()
-        row("XML_VBK_ID") = 1 + t.Rows.Select(Function(r) Cell(r, "XML_VBK_ID")).Where(Function(v) Not TypeOf v Is DBNull).Select(Function(v) CInt(v)).DefaultIfEmpty(0).Max()
+        row("XML_VBK_ID") = NextId(t, "XML_VBK_ID")
         AddRow("XML_VBK", t, row)
         ' The lists of a VBK deleted before under the same number go with it.
         For Each listName In {"XML_VBK_IN_PART", "XML_VBK_PS_PEREVOD", "XML_VBK_PS_MOD"}
@@ -987,7 +970,7 @@ Public Class SqlStore
         For Each d In details
             Dim lt As Table = Nothing
             If Not tables.TryGetValue(d.Item1, lt) Then lt = New Table()
-            d.Item2(d.Item1 & "_ID") = 1 + lt.Rows.Select(Function(r) Cell(r, d.Item1 & "_ID")).Where(Function(v) Not TypeOf v Is DBNull).Select(Function(v) CInt(v)).DefaultIfEmpty(0).Max()
+            d.Item2(d.Item1 & "_ID") = NextId(lt, d.Item1 & "_ID")
             d.Item2("XML_VBK_ID") = row("XML_VBK_ID")
             AddRow(d.Item1, lt, d.Item2)
         Next
@@ -1041,7 +1024,6 @@ Public Class SqlStore
                         If Not tables.TryGetValue(n, x) Then x = New Table()
                         Return x
                     End Function
-        Dim nextId = Function(x As Table, column As String) 1 + x.Rows.Select(Function(r) Cell(r, column)).Where(Function(v) Not TypeOf v Is DBNull).Select(Function(v) CInt(v)).DefaultIfEmpty(0).Max()
         Dim vbk = table("XML_VBK").Rows.FirstOrDefault(Function(r) Normal(Cell(r, "XML_VBK_ID")) = Normal(passed("XML_VBK_ID")))
         For Each a In args.Where(Function(x) x.IsOutput)
             res.Outputs(a.Name) = If(a.Name = "ERROR_MSG", CObj(""), If(a.Name = "WARNING_SALDO" OrElse a.Name = "WARNING_ZADOL", CObj(False), CObj(0)))
@@ -1050,14 +1032,14 @@ Public Class SqlStore
         Dim clients = table("RESIDENTS"), ps = table("PS")
         Dim client As Object = If(given("RESIDENT_ID"), passed("RESIDENT_ID"), Nothing)
         If client Is Nothing Then
-            client = nextId(clients, "RESIDENT_ID")
+            client = NextId(clients, "RESIDENT_ID")
             AddRow("RESIDENTS", clients, New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {
                 {"RESIDENT_ID", client}, {"BANK_ID", passed("BANK_ID")}, {"TYPE", "U"}, {"NAMER", Cell(vbk, "RESIDENT")}, {"NAMER_FOR_LIST", Cell(vbk, "RESIDENT")},
                 {"INN", Cell(vbk, "INN")}, {"KPP", Cell(vbk, "KPP")}, {"OGRN", Cell(vbk, "REG_NUM")}})
         End If
         Dim sum As Decimal
         Dim uk As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {
-            {"PS_ID", nextId(ps, "PS_ID")}, {"BANK_ID", passed("BANK_ID")}, {"RESIDENT_ID", client}, {"PRIZ_138", "2"},
+            {"PS_ID", NextId(ps, "PS_ID")}, {"BANK_ID", passed("BANK_ID")}, {"RESIDENT_ID", client}, {"PRIZ_138", "2"},
             {"N_PS", If(given("N_PS"), passed("N_PS"), Cell(vbk, "PASPORT"))}, {"D_PS", If(given("D_PS"), passed("D_PS"), XmlDay(Cell(vbk, "DATE")))},
             {"N_KONTR", Cell(vbk, "D104")}, {"D_KONTR", XmlDay(Cell(vbk, "D105"))}, {"KVALK", Cell(vbk, "D107")}, {"D_END", XmlDay(Cell(vbk, "D109"))},
             {"SUMK", If(Decimal.TryParse(TdsType.ToText(Cell(vbk, "D108")), NumberStyles.Float, CultureInfo.InvariantCulture, sum), CObj(sum), DBNull.Value)}}
@@ -1068,7 +1050,7 @@ Public Class SqlStore
         Dim partners = table("IN_PART")
         For Each p In table("XML_VBK_IN_PART").Rows.Where(Function(r) Normal(Cell(r, "XML_VBK_ID")) = Normal(Cell(vbk, "XML_VBK_ID"))).ToList()
             AddRow("IN_PART", partners, New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {
-                {"PARTNER_ID", nextId(partners, "PARTNER_ID")}, {"BANK_ID", passed("BANK_ID")}, {"RESIDENT_ID", client},
+                {"PARTNER_ID", NextId(partners, "PARTNER_ID")}, {"BANK_ID", passed("BANK_ID")}, {"RESIDENT_ID", client},
                 {"NAMEP", Cell(p, "D101")}, {"NAMES", Cell(p, "D102")}, {"KODS", Cell(p, "D103")}})
         Next
         Dim transfers = table("PS_PEREVOD")
@@ -1077,7 +1059,7 @@ Public Class SqlStore
         records.Add(New Object() {BankRegNumber(passed("BANK_ID")), If(given("D_OFORM_PEREVOD"), passed("D_OFORM_PEREVOD"), DBNull.Value), DBNull.Value, DBNull.Value})
         For i = 0 To records.Count - 1
             AddRow("PS_PEREVOD", transfers, New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {
-                {"PEREVOD_ID", nextId(transfers, "PEREVOD_ID")}, {"BANK_ID", passed("BANK_ID")}, {"RESIDENT_ID", client}, {"PS_ID", uk("PS_ID")},
+                {"PEREVOD_ID", NextId(transfers, "PEREVOD_ID")}, {"BANK_ID", passed("BANK_ID")}, {"RESIDENT_ID", client}, {"PS_ID", uk("PS_ID")},
                 {"NPP", i + 1}, {"REGNB", records(i)(0)}, {"D_OFORM_PEREVOD", records(i)(1)}, {"D_CLOSE", records(i)(2)}, {"O_CLOSE", records(i)(3)}})
         Next
         vbk("DATE_MOVE_TO_BCC") = Now
@@ -1096,7 +1078,7 @@ Public Class SqlStore
         Dim last = transfers.Rows.LastOrDefault(Function(x) Normal(Cell(x, "PS_ID")) = Normal(Cell(uk, "PS_ID")))
         If last Is Nothing Then
             last = New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {
-                {"PEREVOD_ID", 1 + transfers.Rows.Select(Function(x) Cell(x, "PEREVOD_ID")).Where(Function(v) Not TypeOf v Is DBNull).Select(Function(v) CInt(v)).DefaultIfEmpty(0).Max()},
+                {"PEREVOD_ID", NextId(transfers, "PEREVOD_ID")},
                 {"BANK_ID", Cell(uk, "BANK_ID")}, {"RESIDENT_ID", Cell(uk, "RESIDENT_ID")}, {"PS_ID", Cell(uk, "PS_ID")}, {"NPP", 1}, {"REGNB", BankRegNumber(Cell(uk, "BANK_ID"))}}
             AddRow("PS_PEREVOD", transfers, last)
         End If
@@ -1163,12 +1145,7 @@ Public Class SqlStore
             AddColumn(t, column)
             Save()
         End If
-        Dim res As New CallResult()
-        Dim rs As New ResultSet()
-        rs.Columns.Add("RC")
-        rs.Rows.Add(New Object() {0})
-        res.Sets.Add(rs)
-        Return res
+        Return StatusAnswer(0)
     End Function
 
     ''' <summary>SPR_CONFIRM_EXCLUDE_PD_FROM_SPR: the document @PD_ID leaves its certificate (SPR_ID and NPP cleared);
@@ -1185,12 +1162,8 @@ Public Class SqlStore
             Next
             Save()
         End If
-        Dim res As New CallResult()
+        Dim res = StatusAnswer(rc)
         res.Status = rc
-        Dim rs As New ResultSet()
-        rs.Columns.Add("RC")
-        rs.Rows.Add(New Object() {rc})
-        res.Sets.Add(rs)
         Return res
     End Function
 
