@@ -568,7 +568,6 @@ Public Class Jobs05_09EditorsTests
                     End Sub)
                 frm.Add("2")
                 Assert.True(answers.Texts.Count = 1, String.Join(" | ", answers.Texts))
-                Assert.True(answers.Texts.Count = 1, String.Join(" | ", answers.Texts))
                 Assert.Contains("Справка добавлена.", answers.Texts(0))
             End Using
             Dim row = jobs.Rows("SPR_VAL_OPR_SELECT_VO", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single()

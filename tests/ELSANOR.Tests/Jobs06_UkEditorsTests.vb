@@ -8,39 +8,12 @@ Public Class Jobs06_UkEditorsTests
         Me.db = db
     End Sub
 
-    ''' <summary>The client typed a legal entity, as the client card saves it; a registered contract of it (PRIZ_138 "2" the
-    ''' 181-И form, "1" the 138-И passport, "" the 117-И one).</summary>
-    Private Shared Function Registered(jobs As DocumentJobs, nPS As String, Optional priz138 As String = "2", Optional isContract As Integer = 1) As Integer
+    ''' <summary>The client typed a legal entity, as the client card saves it; a registered contract of it in the 181-И form.</summary>
+    Private Shared Function Registered(jobs As DocumentJobs, nPS As String, Optional isContract As Integer = 1) As Integer
         jobs.Rows("RESIDENTS_UPDATE", "@RESIDENT_ID", jobs.ResidentID, "@TYPE", "U", "@DGR", New Date(2010, 1, 15))
         Return jobs.Insert("UK_INSERT", "@PS_ID", "@RESIDENT_ID", jobs.ResidentID, "@N_PS", nPS, "@D_PS", New Date(2024, 2, 1),
-                           "@PRIZ_138", priz138, "@IS_CONTRACT", isContract, "@NAMEB_OFORM", "АО «Банк»", "@NAMER", "ООО «Документы»", "@OGRN", "1027700000001", "@INN", "7700000001", "@KPP", "770001001", "@DOG_ID", 1, "@DOG_NPP", 1, "@DGR", New Date(2010, 1, 15), "@P_KODS", "840")
+                           "@PRIZ_138", "2", "@IS_CONTRACT", isContract, "@NAMEB_OFORM", "АО «Банк»", "@NAMER", "ООО «Документы»", "@OGRN", "1027700000001", "@INN", "7700000001", "@KPP", "770001001", "@DOG_ID", 1, "@DOG_NPP", 1, "@DGR", New Date(2010, 1, 15), "@P_KODS", "840")
     End Function
-
-    Private Shared Function Field(frm As Form, name As String) As Control
-        Return CType(frm.GetType().GetProperty(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(frm), Control)
-    End Function
-
-    ''' <summary>A step of the user on the open card, once its own message boxes (while it loads) are answered; then the card closed.</summary>
-    Private Shared Sub OnCard(card As Form, work As System.Action)
-        Dim later As New Timer With {.Interval = 100}
-        AddHandler later.Tick,
-            Sub()
-                If Not card.Modal OrElse Application.OpenForms.Cast(Of Form).Any(Function(f) f.GetType().Name = "MessageBoxForm") Then Return
-                later.Stop()
-                later.Dispose()
-                Try
-                    work()
-                Finally
-                    If Not card.IsDisposed Then card.Close()
-                End Try
-            End Sub
-        later.Start()
-    End Sub
-
-    ''' <summary>«Сохранить» pressed on the card.</summary>
-    Private Shared Sub Saving(card As Form)
-        OnCard(card, Sub() DocumentJobs.Handler(card, "btnSave_Click", card, EventArgs.Empty))
-    End Sub
 
     <Fact>
     Public Sub RecommendCreditAgreementFor4512U_SetsAndClearsTheMark() ' 6.8
@@ -50,7 +23,7 @@ Public Class Jobs06_UkEditorsTests
             Dim marked As Object = Nothing
 
             jobs.Driving(Of FrmUK_Credit)(Sub() frm.Edit(),
-                Sub(card) OnCard(card, Sub()
+                Sub(card) Jobs06_UkMoreTests.OnCard(card, Sub()
                                            DocumentJobs.Handler(card, "btn4512Rec_Click", card, EventArgs.Empty)
                                            marked = jobs.Rows("UK_SELECT", "@PS_ID", a).Rows(0)("D_REC_SEND_FTS")
                                            DocumentJobs.Handler(card, "btn4512Clear_Click", card, EventArgs.Empty)

@@ -90,7 +90,7 @@ Public Class Jobs06_UkMoreTests
     ''' kind of contract (the number is generated), the client's sign, the contract, and (when given) the way and date the
     ''' documents came, then presses «Добавить». Returns the contract's DOG_ID; seen(card) looks at the card before it closes.
     ''' </summary>
-    Friend Shared Function AddingTradeContract(jobs As DocumentJobs, documentsGiven As Boolean, Optional seen As System.Action(Of Form) = Nothing) As Integer
+    Private Shared Function AddingTradeContract(jobs As DocumentJobs, documentsGiven As Boolean, Optional seen As System.Action(Of Form) = Nothing) As Integer
         jobs.Rows("RESIDENTS_UPDATE", "@RESIDENT_ID", jobs.ResidentID, "@TYPE", "U", "@DGR", New Date(2010, 1, 15), "@OGRN", "1027700000001", "@INN", "7700000001", "@KPP", "770001001")
         Dim partner = jobs.Insert("IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", jobs.ResidentID, "@NAMEP", "Lieferant GmbH", "@KODS", "276", "@TYPE", "1", "@NAME_TYPE", "Юридическое лицо")
         Dim dog = jobs.Insert("DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", jobs.ResidentID, "@DOG_NPP", 1, "@LAST_DOG_NPP", 1, "@IS_CONTRACT", 1,
@@ -123,6 +123,25 @@ Public Class Jobs06_UkMoreTests
             Dim uk = jobs.Rows("UK_SELECT", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single()
             Assert.Matches("^" & Common.gBaseDate.ToString("yyMM") & "[0-9]{4}/1000/0000/1/1$", CStr(uk("N_PS")))
             Assert.Equal(dog, CInt(uk("DOG_ID")))
+
+            ' Its VBK, built by the program's own builder (the one 6.7, 13.17 and 16.3 call), carries the registration
+            ' record the card saved. The counterparty is linked as the builder's IN_PART_SELECT_BY_PS finds it here.
+            Dim partner = jobs.Rows("IN_PART_SELECT", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single()
+            jobs.Rows("IN_PART_UPDATE", "@PARTNER_ID", partner("PARTNER_ID"), "@PS_ID", uk("PS_ID"))
+            Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "ukvbk_" & Guid.NewGuid().ToString("N"))
+            IO.Directory.CreateDirectory(folder)
+            ' The builder names its file folder & "\" & name, as it is here.
+            Dim file = folder & "\VBK.xml"
+            Try
+                ReadBCCASSET()
+                Assert.Equal(0, Make_XML_VBK_KONTRAKT_181I(CStr(uk("N_PS")), jobs.ResidentID, CInt(uk("PS_ID")), folder, "VBK.xml", Now))
+                Dim vbk = IO.File.ReadAllText(file)
+                Assert.Contains("<Pasport>" & CStr(uk("N_PS")) & "</Pasport>", vbk)
+                Assert.Contains("<D111>" & gBankRegNumber & "</D111>", vbk)
+            Finally
+                IO.File.Delete(file)
+                IO.Directory.Delete(folder, True)
+            End Try
         End Using
     End Sub
 

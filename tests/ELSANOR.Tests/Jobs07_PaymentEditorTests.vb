@@ -33,10 +33,6 @@ Public Class Jobs07_PaymentEditorTests
         End While
     End Sub
 
-    Private Shared Function Listed(frm As FrmMDI_OPLATA) As List(Of Integer)
-        Return CType(frm.Table, DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("OPL_ID").Value)).ToList()
-    End Function
-
     ''' <summary>A payment saved as the editor saves it (OPLATA_INSERT with the editor's fields).</summary>
     Private Shared Function Payment(jobs As DocumentJobs, npp As Integer, sum As Decimal, Optional direction As String = "1", Optional kodop As String = "10100") As Integer
         Return jobs.Insert("OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", jobs.ResidentID, "@NPP", npp, "@D_REFER", New Date(2024, 3, 4),
@@ -75,7 +71,7 @@ Public Class Jobs07_PaymentEditorTests
             Assert.Equal("1", CStr(row("DIRECTION")))
             Assert.Equal(150D, CDec(row("SUMP")))
             Assert.Equal(1, CInt(row("NPP")))
-            Assert.Equal({CInt(row("OPL_ID"))}, Listed(frm))
+            Assert.Equal({CInt(row("OPL_ID"))}, Jobs07_PaymentsTests.Listed(frm))
         End Using
     End Sub
 
@@ -275,7 +271,7 @@ Public Class Jobs07_PaymentEditorTests
             Payment(jobs, 1, 100D, "1")
             Dim outgoing = Payment(jobs, 2, 50D, "2")
             Dim list = jobs.Open(Of FrmMDI_OPLATA)(MDI.MDIForm.Oplata)
-            Assert.Equal(2, Listed(list).Count)
+            Assert.Equal(2, Jobs07_PaymentsTests.Listed(list).Count)
             Try
                 Using answers = New ModalAnswers().Answer(Of FrmMDI_OPLATA_FILTER)(
                     Sub(f)
@@ -287,7 +283,7 @@ Public Class Jobs07_PaymentEditorTests
                     Assert.Empty(answers.Texts)
                 End Using
                 Assert.Equal(FrmMDI_OPLATA.FilterOplata.Advanced, FrmMDI_OPLATA.Filter)
-                Assert.Equal({outgoing}, Listed(list))
+                Assert.Equal({outgoing}, Jobs07_PaymentsTests.Listed(list))
             Finally
                 FrmMDI_OPLATA.Filter = FrmMDI_OPLATA.FilterOplata.All
                 FrmMDI_OPLATA_FILTER.pDirection = ""

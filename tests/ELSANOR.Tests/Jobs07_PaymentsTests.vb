@@ -13,7 +13,7 @@ Public Class Jobs07_PaymentsTests
                            "@DIRECTION", direction, "@KODOP", "10100", "@VALP", valp, "@SUMP", sump, "@VALK", valk, "@SUMK", sumk)
     End Function
 
-    Private Shared Function Listed(frm As FrmMDI_OPLATA) As List(Of Integer)
+    Friend Shared Function Listed(frm As FrmMDI_OPLATA) As List(Of Integer)
         Return CType(frm.Table, DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("OPL_ID").Value)).ToList()
     End Function
 

@@ -28,40 +28,6 @@ Public Class Jobs11_CalcReportsTests
         combo.SelectedIndex = combo.Items.Cast(Of Object)().ToList().FindIndex(Function(x) x.ToString().Contains(text))
     End Sub
 
-    ' 14.6 / 14.10 Lists of corrective declarations and statistical forms: one form, opened with True by the
-    ' declarations item and False by the statistical forms item; the chosen client's documents reach the report.
-    <Theory>
-    <InlineData("mnuKDT_REPORTfromFTSMnu_Click", "SPR_CONFIRM_SELECT_KOR_GTD")>
-    <InlineData("mnuKSF_REPORTfromFTSMnu_Click", "SPR_CONFIRM_SELECT_KOR_STAT")>
-    Public Sub CorrectiveDeclarations_ShowTheChosenClientsDocuments(menu As String, procedure As String)
-        Dim chosen = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Корректор»", "@NAMER_FOR_LIST", "ООО «Корректор»")
-        Dim other = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Другой»", "@NAMER_FOR_LIST", "ООО «Другой»")
-        Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@RC", "@RESIDENT_ID", chosen, "@N_GTD", "10702010/150326/0000101", "@KOR_GTD", 1)
-        Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@RC", "@RESIDENT_ID", other, "@N_GTD", "10702010/150326/0000202", "@KOR_GTD", 1)
-        Dim main = MainWindow()
-        Dim title As String = Nothing
-        Using answers = New ModalAnswers().Answer(Of FrmOTCHET_KOR_DT)(
-            Sub(f)
-                title = f.Text
-                Pick(f.cmbResidents, "ООО «Корректор»")
-                f.RadioBtnPrintWindow.Checked = True
-                f.btnPrint.PerformClick()
-            End Sub)
-            Try
-                Run(main, menu)
-            Finally
-                CloseMainWindow()
-            End Try
-            Assert.True(answers.Texts.Count = 0, String.Join(" | ", answers.Texts))
-        End Using
-        Dim shown = ShownText()
-        CloseViewers()
-        Assert.Equal(procedure = "SPR_CONFIRM_SELECT_KOR_STAT", title = "Список корректирующих статистических форм")
-        Assert.Contains(procedure, shown)
-        Assert.Contains("10702010/150326/0000101", shown)
-        Assert.DoesNotContain("10702010/150326/0000202", shown)
-    End Sub
-
     ' 11.6 0409664 → export to PTK PSD, for a period: the marked bank (by its BIK) with its attributes and the signatories go to the
     ' exchange file, dated the working day after the period; a bank without operations gets the pr00 line.
     <Fact>

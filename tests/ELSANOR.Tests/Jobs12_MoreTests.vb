@@ -9,24 +9,10 @@ Public Class Jobs12_MoreTests
         Me.db = db
     End Sub
 
-    Private Shared Function ShownReport() As CrystalDecisions.Windows.Forms.CrystalReportViewer
-        Return CType(GetType(FrmReportViewer).GetField("Viewer", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), CrystalDecisions.Windows.Forms.CrystalReportViewer)
-    End Function
-
     Private Shared Function ReportRows() As IEnumerable(Of DataRow)
-        Dim data = CType(GetType(CrystalDecisions.CrystalReports.Engine.ReportDocument).GetProperty("Tables", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(ShownReport().ReportSource), IList(Of DataTable))
+        Dim data = CType(GetType(CrystalDecisions.CrystalReports.Engine.ReportDocument).GetProperty("Tables", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Jobs12_ToDoTests.ShownReport().ReportSource), IList(Of DataTable))
         Return data.Single().Rows.Cast(Of DataRow)()
     End Function
-
-    Private Shared Sub CloseViewers()
-        For Each f In Application.OpenForms.OfType(Of FrmReportViewer)().ToList()
-            f.Dispose()
-        Next
-    End Sub
-
-    Private Shared Sub PickResident(combo As ComboBox, name As String)
-        combo.SelectedIndex = combo.Items.Cast(Of Object)().ToList().FindIndex(Function(x) x.ToString().Contains(name))
-    End Sub
 
     Private Function NewClientWithUk(name As String, nPS As String) As Integer()
         Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@TYPE", "U")
@@ -77,7 +63,7 @@ Public Class Jobs12_MoreTests
         Try
             Using answers = New ModalAnswers().Answer(Of FrmWARN_173_19_1)(
                 Sub(f)
-                    PickResident(f.cmbResidents, name)
+                    Jobs12_ToDoTests.PickResident(f.cmbResidents, name)
                     f.chk173_1_1.Checked = True
                     f.chk173_1_2.Checked = False
                     f.chk173_1_3_OSN.Checked = False
@@ -87,10 +73,10 @@ Public Class Jobs12_MoreTests
                 End Sub)
                 Run(main, "mnuWarn_173_19_1_Click")
             End Using
-            Assert.IsType(Of WARN_173_19_1_1)(ShownReport().ReportSource)
+            Assert.IsType(Of WARN_173_19_1_1)(Jobs12_ToDoTests.ShownReport().ReportSource)
             Assert.Contains(ReportRows(), Function(r) CStr(r("N_PS")) = "12020001/1481/0000/2/1")
         Finally
-            CloseViewers()
+            Jobs12_ToDoTests.CloseViewers()
             CloseMainWindow()
         End Try
     End Sub
@@ -107,7 +93,7 @@ Public Class Jobs12_MoreTests
             Using answers
                 answers.Answer(Of FrmOTCHET_PROLONG)(
                 Sub(f)
-                    PickResident(f.cmbResidents, name)
+                    Jobs12_ToDoTests.PickResident(f.cmbResidents, name)
                     f.BtnFilter.PerformClick()
                     f.gridPS.ChooseRow(f.gridPS.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PS_ID").Value) = ids(1)).Index, True)
                     f.RadioBtnView.Checked = True
@@ -116,9 +102,9 @@ Public Class Jobs12_MoreTests
                 Run(main, "mnuListUKToProlong_Click")
                 Assert.True(answers.Texts.Count = 0, String.Join(" | ", answers.Texts))
             End Using
-            Assert.IsType(Of UK_PROLONG)(ShownReport().ReportSource)
+            Assert.IsType(Of UK_PROLONG)(Jobs12_ToDoTests.ShownReport().ReportSource)
         Finally
-            CloseViewers()
+            Jobs12_ToDoTests.CloseViewers()
             CloseMainWindow()
         End Try
         Dim saved = Rows(db.ConnectionString(), "TUNER_REPORTS_SELECT", "@UID", BCCAS.Current.User.UID, "@REPORT_NAME", "FRMOTCHET_PROLONG")

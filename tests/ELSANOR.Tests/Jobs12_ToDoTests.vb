@@ -121,17 +121,17 @@ Public Class Jobs12_ToDoTests
     End Sub
 
     ''' <summary>The viewer the report routines hand their report to.</summary>
-    Private Shared Function ShownReport() As CrystalDecisions.Windows.Forms.CrystalReportViewer
+    Friend Shared Function ShownReport() As CrystalDecisions.Windows.Forms.CrystalReportViewer
         Return CType(GetType(FrmReportViewer).GetField("Viewer", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), CrystalDecisions.Windows.Forms.CrystalReportViewer)
     End Function
 
-    Private Shared Sub CloseViewers()
+    Friend Shared Sub CloseViewers()
         For Each f In Application.OpenForms.OfType(Of FrmReportViewer)().ToList()
             f.Dispose()
         Next
     End Sub
 
-    Private Shared Sub PickResident(combo As ComboBox, name As String)
+    Friend Shared Sub PickResident(combo As ComboBox, name As String)
         combo.SelectedIndex = combo.Items.Cast(Of Object)().ToList().FindIndex(Function(x) x.ToString().Contains(name))
     End Sub
 

@@ -222,11 +222,14 @@ Public Class Jobs14_FtsTests
     ''' The list of corrective declarations (or statistical forms) the menu opens, for the client and UK chosen, shown
     ''' in the window; what the report viewer shows.
     ''' </summary>
+    Private correctiveTitle As String
+
     Private Function CorrectiveList(menu As String, client As String, nPs As String) As String
         Dim main = MainWindow()
         Try
             Using answers = New ModalAnswers().Answer(Of FrmOTCHET_KOR_DT)(
                 Sub(f)
+                    correctiveTitle = f.Text
                     f.cmbResidents.SelectedIndex = f.cmbResidents.Items.IndexOf(client)
                     f.cmbPS.SelectedIndex = f.cmbPS.Items.IndexOf(nPs)
                     f.RadioBtnPrintWindow.Checked = True
@@ -262,6 +265,7 @@ Public Class Jobs14_FtsTests
         ClientWithCorrectedPd("ООО «Другой " & tag & "»", "10702030/010224/" & tag & "2")
         Dim shown = CorrectiveList("mnuKDT_REPORTfromFTSMnu_Click", "ООО «КДТ " & tag & "»", nPs)
         Assert.Contains("SPR_CONFIRM_SELECT_KOR_GTD", shown)
+        Assert.NotEqual("Список корректирующих статистических форм", correctiveTitle)
         Assert.Contains("10702030/010224/" & tag & "1", shown)
         Assert.DoesNotContain("10702030/010224/" & tag & "2", shown)
     End Sub
@@ -274,6 +278,7 @@ Public Class Jobs14_FtsTests
         Dim nPs = ClientWithCorrectedPd("ООО «КСФ " & tag & "»", "10702030/010224/" & tag & "3")
         Dim shown = CorrectiveList("mnuKSF_REPORTfromFTSMnu_Click", "ООО «КСФ " & tag & "»", nPs)
         Assert.Contains("SPR_CONFIRM_SELECT_KOR_STAT", shown)
+        Assert.Equal("Список корректирующих статистических форм", correctiveTitle)
         Assert.Contains("10702030/010224/" & tag & "3", shown)
     End Sub
 
