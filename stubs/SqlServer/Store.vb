@@ -110,6 +110,7 @@ Public Class SqlStore
             If name = "PS_ALL_PEREOF" Then Return ChangeUk(args)
             If name = "XML_VBK_MOVE_SELECT" Then Return VbkToMove(args)
             If name = "XML_VBK_CONTRACT_IMPORT" OrElse name = "XML_VBK_CREDIT_IMPORT" Then Return ImportVbk(args)
+            If name = "TUNER_PATH_SAVE" OrElse name = "TUNER_PATH_SAVE_ALL_BANKS" OrElse name = "TUNER_PATH_SELECT_BY_NAME" Then Return TunerPath(name, args)
             If name = "GRAFIC_FILES_LIST_CHANGE_TYPE_SAVE" OrElse name = "GRAFIC_FILES_CHANGE_TYPE_SAVE" Then Return ChangeTypeSave(name, args)
             Dim listed = Raspred(name, args)
             If listed IsNot Nothing Then Return listed
@@ -1130,6 +1131,36 @@ Public Class SqlStore
         End If
         res.Sets.Add(rs)
         Return res
+    End Function
+
+    ''' <summary>The working folders (table TUNER_PATH: BANK_ID, NAME, PATH). TUNER_PATH_SAVE keeps @PATH under @BANK_ID
+    ''' and @NAME (BANK_ID 0: for every bank), TUNER_PATH_SAVE_ALL_BANKS under each bank; TUNER_PATH_SELECT_BY_NAME
+    ''' answers the bank's own row of the name, else the one kept for every bank.</summary>
+    Private Function TunerPath(name As String, args As List(Of SqlArg)) As CallResult
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim t As Table = Nothing, banks As Table = Nothing
+        If Not tables.TryGetValue("TUNER_PATH", t) Then t = New Table()
+        Dim rowOf = Function(bank As String) t.Rows.FirstOrDefault(Function(r) Normal(Cell(r, "BANK_ID")) = bank AndAlso Normal(Cell(r, "NAME")) = Normal(passed("NAME")))
+        If name = "TUNER_PATH_SELECT_BY_NAME" Then
+            Dim res As New CallResult()
+            Dim rs As New ResultSet()
+            rs.Columns.Add("PATH")
+            Dim found = If(rowOf(Normal(passed("BANK_ID"))), rowOf("0"))
+            If found IsNot Nothing Then rs.Rows.Add(New Object() {Cell(found, "PATH")})
+            res.Sets.Add(rs)
+            Return res
+        End If
+        Dim forBanks = If(name = "TUNER_PATH_SAVE", {Normal(passed("BANK_ID"))},
+                          If(tables.TryGetValue("BANKS", banks), banks.Rows.Select(Function(b) Normal(Cell(b, "BANK_ID"))).Distinct().ToArray(), {}))
+        For Each bank In forBanks
+            Dim row = rowOf(bank)
+            If row Is Nothing Then
+                AddRow("TUNER_PATH", t, New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {{"BANK_ID", CInt(bank)}, {"NAME", passed("NAME")}, {"PATH", passed("PATH")}})
+            Else
+                row("PATH") = passed("PATH") : Save()
+            End If
+        Next
+        Return StatusAnswer(0)
     End Function
 
     ''' <summary>VIDOP_UPDATE_PR: the code @KOD of the operation codes gets @PR in its flag column named by @PR_NAME

@@ -293,4 +293,82 @@ Public Class Jobs02_SettingsTests
         End Try
     End Sub
 
+    ' 2.1 A folder saved in «Рабочие каталоги» is read back at the next start (the database keeps it per bank); the
+    ' saving of a blank folder clears it again.
+    <Fact>
+    Public Sub WorkingDirectories_SavedFolderIsReadAtTheNextStart()
+        Dim folder = IO.Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "letters_" & Guid.NewGuid().ToString("N"))).FullName
+        Dim save = Sub(text As String)
+                       Dim main = MainWindow()
+                       Using answers = New ModalAnswers().Answer(Of FrmTunerDir)(
+                           Sub(f)
+                               f.tbPathLetters.Text = text
+                               f.btnSavePathDir.PerformClick()
+                           End Sub)
+                           Try
+                               Run(main, "mnuSettingsDir_Click")
+                           Finally
+                               CloseMainWindow()
+                           End Try
+                       End Using
+                   End Sub
+        Try
+            save(folder)
+            gPathLetters = ""
+            MainWindow()
+            CloseMainWindow()
+            Assert.Equal(folder, gPathLetters)
+        Finally
+            save("")
+            IO.Directory.Delete(folder)
+        End Try
+        MainWindow()
+        CloseMainWindow()
+        Assert.Equal("", gPathLetters)
+    End Sub
+
+    ' 2.8 Штамп электронного документа: a stamp of two lines added from the list of stamps shows both lines, in order,
+    ' when it is opened again.
+    <Fact>
+    Public Sub EDocumentStamp_KeepsItsLinesWhenOpenedAgain()
+        Dim name = "Штамп " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim lines = {"Документ подписан", "электронной подписью"}
+        Dim opened = 0, added = 0
+        Dim reopened As String() = Nothing
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers()
+                answers.Answer(Of FrmPrintImage)(
+                    Sub(f)
+                        f.TabList.SelectedTab = f.TabESList
+                        f.bAdd.PerformClick()
+                        f.gridStampList.CurrentCell = f.gridStampList.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ES_NAME").Value) = name).Cells("ES_NAME")
+                        f.bEdit.PerformClick()
+                    End Sub)
+                answers.Answer(Of FrmPrintES)(
+                    Sub(f)
+                        opened += 1
+                        If opened = 1 Then
+                            f.tbES_NAME.Text = name
+                            f.bAdd.PerformClick()
+                            f.bAdd.PerformClick()
+                            f.btnSave.PerformClick()
+                        Else
+                            reopened = f.gridStamp.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("STR_TEXT").Value)).ToArray()
+                        End If
+                    End Sub)
+                answers.Answer(Of FrmPrintESAddStr)(
+                    Sub(f)
+                        f.tbText.Text = lines(added)
+                        added += 1
+                        f.btnAdd.PerformClick()
+                    End Sub)
+                Run(main, "MnuPrintLOGO_Click")
+            End Using
+        Finally
+            CloseMainWindow()
+        End Try
+        Assert.Equal(lines, reopened)
+    End Sub
+
 End Class

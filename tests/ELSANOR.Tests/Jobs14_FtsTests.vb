@@ -16,21 +16,6 @@ Public Class Jobs14_FtsTests
         Return Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), prefix & Guid.NewGuid().ToString("N"))).FullName
     End Function
 
-    ''' <summary>
-    ''' A detail of the signed-in bank as the exchanges read it; returns the one it replaces (the seed bank has no
-    ''' KPP).
-    ''' </summary>
-    Private Shared Function SetBankField(name As String, value As String) As String
-        Common.gBankRegNumber.ToString()
-        Dim session = GetType(BCCAS.Bank).Assembly.GetType("BCCAS.Session")
-        Dim bank = session.GetField("Bank", BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Static).GetValue(Nothing)
-        Dim values = DirectCast(GetType(BCCAS.Bank).GetField("_values", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(bank), Dictionary(Of String, String))
-        Dim old As String = Nothing
-        values.TryGetValue(name, old)
-        values(name) = value
-        Return If(old, "")
-    End Function
-
     ''' <summary>A code of a reference list the FTS messages are checked against (procedure LIST_SELECT_NAME).</summary>
     Private Sub SeedCode(list As String, kod As String)
         If Rows(db.ConnectionString(), list & "_SELECT_NAME", "@KOD", kod).Rows.Count = 0 Then
@@ -290,6 +275,7 @@ Public Class Jobs14_FtsTests
         Dim uvDir = NewFolder("uved_")
         Dim arj = "KESDT_1000_0000_" & Date.Today.ToString("yyyyMMdd") & "_" & (Date.Now.Ticks Mod 900 + 100)
         Dim id = Insert(db.ConnectionString(), "GTD_ARJ_BANK_INSERT", "@GTD_ARJ_BANK_ID", "@ARJFILENAME", arj & ".arj", "@NUM_F", 1, "@DATE_F", Date.Today)
+        Dim other = Insert(db.ConnectionString(), "GTD_ARJ_BANK_INSERT", "@GTD_ARJ_BANK_ID", "@ARJFILENAME", arj & "1.arj", "@NUM_F", 2, "@DATE_F", Date.Today)
         Dim notice = "UV" & arj & ".xml"
         File.WriteAllText(Path.Combine(uvDir, notice), "Архивный файл " & arj & ".arj" & vbCrLf & "Результат: принят" & vbCrLf, Text.Encoding.GetEncoding(1251))
         Dim status As String = Nothing
@@ -315,6 +301,8 @@ Public Class Jobs14_FtsTests
         Dim saved = Rows(db.ConnectionString(), "GTD_ARJ_BANK_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("GTD_ARJ_BANK_ID").ToString() = CStr(id))
         Assert.Equal("1", CStr(saved("STATUS_CHECK")))
         Assert.Equal(notice, CStr(saved("KVIT_FILENAME")))
+        ' The bank's other archive keeps no notice.
+        Assert.Equal("", Rows(db.ConnectionString(), "GTD_ARJ_BANK_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("GTD_ARJ_BANK_ID").ToString() = CStr(other))("KVIT_FILENAME").ToString())
         Assert.False(File.Exists(Path.Combine(uvDir, notice)))
         Assert.True(File.Exists(Path.Combine(uvDir, Date.Today.ToString("dd.MM.yyyy"), notice)))
     End Sub
@@ -395,12 +383,11 @@ Public Class Jobs14_FtsTests
     <Fact>
     Public Sub FnsCertificates_AreTakenIntoTheirQueries()
         ReadBCCASSET()
-        Dim oldKpp = SetBankField("KPP", "770101001")
         Dim replies = NewFolder("fns_")
         Dim esId = Insert(db.ConnectionString(), "PR211_INSERT", "@ES_ID", "@ES_YEAR", "2024", "@ES_D_CREATE", #2/1/2024#, "@N_SCHET", "DE89370400440532013000")
         Dim name = "ZAS1" & Common.gBankBIK.Substring(2, 7) & "_996520240201_" & esId.ToString("000000") & ".txt"
         Dim reply = String.Join(vbCrLf, "ИдФайл:F1", "ТелОтпр:100", "ДолжнОтпр:Инспектор", "ФамОтпр:Петрова", "НомЗапр:2024_" & esId,
-                                "ДатаЗапр:01.02.2024", "ИННКО:" & BCCAS.Current.Bank.INN, "КППКО:770101001", "РегНомКО:1000", "НомФ:0",
+                                "ДатаЗапр:01.02.2024", "ИННКО:" & BCCAS.Current.Bank.INN, "КППКО:" & BCCAS.Current.Bank.KPP, "РегНомКО:1000", "НомФ:0",
                                 "НомСпр:15", "ДатаСпр:05.02.2024", "КодНалич:1", "===") & vbCrLf
         File.WriteAllText(Path.Combine(replies, name), reply, Text.Encoding.GetEncoding(866))
         Dim main = MainWindow()
@@ -418,7 +405,6 @@ Public Class Jobs14_FtsTests
         Finally
             CloseMainWindow()
             Common.gPathFromFNS211PR = kept
-            SetBankField("KPP", oldKpp)
         End Try
         Dim query = Rows(db.ConnectionString(), "PR211_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("ES_ID").ToString() = CStr(esId))
         Assert.Equal("1", CStr(query("FNS_REPLY_TYPE")))
@@ -555,6 +541,7 @@ Public Class Jobs14_FtsTests
         Dim uvDir = NewFolder("uv172_")
         Dim arj = "UFTS_" & (Date.Now.Ticks Mod 900 + 100) & "_3.arj"
         Dim id = Insert(db.ConnectionString(), "U172_ES_INSERT", "@FILE_ID", "@ARJFILENAME", arj, "@NUM_F", 3, "@DATE_F", #3/1/2024#, "@DATE_O", #3/1/2024#, "@PR_KVITOK", "0")
+        Dim other = Insert(db.ConnectionString(), "U172_ES_INSERT", "@FILE_ID", "@ARJFILENAME", "1" & arj, "@NUM_F", 4, "@DATE_F", #3/1/2024#, "@DATE_O", #3/1/2024#, "@PR_KVITOK", "0")
         Dim notice = "UVRUBVBK_" & Path.GetFileNameWithoutExtension(arj) & ".xml"
         File.WriteAllText(Path.Combine(uvDir, notice), "<?xml version=""1.0"" encoding=""utf-8""?><UV><ARH>" & arj & "</ARH><REZ_ARH>принят</REZ_ARH>" &
                           "<DATE_ARH>01/03/2024</DATE_ARH><DATE_UV>04/03/2024</DATE_UV><TIME_UV>10:00:00</TIME_UV><SIZE_ARH>1024</SIZE_ARH>" &
@@ -575,6 +562,8 @@ Public Class Jobs14_FtsTests
         Assert.Equal("1", saved("PR_KVITOK").ToString())
         Assert.Equal(#3/4/2024#, CDate(saved("D_REPLY")).Date)
         Assert.Equal(notice, saved("REPLY_FILENAME").ToString())
+        ' The other archive keeps its status.
+        Assert.Equal("0", Rows(db.ConnectionString(), "U172_ES_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("FILE_ID").ToString() = CStr(other))("PR_KVITOK").ToString())
         Assert.True(File.Exists(Path.Combine(uvDir, Date.Today.ToString("dd.MM.yyyy"), notice)))
     End Sub
 
@@ -701,7 +690,6 @@ Public Class Jobs14_FtsTests
     <Fact>
     Public Sub FnsQueries_AreWrittenAndRegistered()
         ReadBCCASSET()
-        Dim oldKpp = SetBankField("KPP", "770101001")
         Dim zapDir = NewFolder("zap211_")
         Dim tag = Guid.NewGuid().ToString("N").Substring(0, 6)
         Dim client = "ООО «Счёт " & tag & "»"
@@ -730,7 +718,6 @@ Public Class Jobs14_FtsTests
         Finally
             CloseMainWindow()
             Common.gPathToFNS211PR = kept
-            SetBankField("KPP", oldKpp)
         End Try
         Dim query = Rows(db.ConnectionString(), "PR211_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("SCHET_ID").ToString() = CStr(schet))
         Dim written = File.ReadAllText(Path.Combine(zapDir, query("ES_FILENAME").ToString() & ".txt"), Text.Encoding.GetEncoding(866))

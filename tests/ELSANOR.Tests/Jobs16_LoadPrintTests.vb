@@ -196,7 +196,8 @@ Public Class Jobs16_LoadPrintTests
     End Sub
 
     ' 16.17 Loading from an АСВКБ XML file: of two client records the one with its name is loaded and marked added (0);
-    ' the one without the required name tag is refused, marked faulty (2) and named in the protocol.
+    ' the one without the required name tag is refused, marked faulty (2) and named in the protocol; the loading
+    ' settings are read without an error.
     <Fact>
     Public Sub XmlLoad_LoadsTheCompleteClientAndRefusesTheOneWithoutName()
         Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "xmlload_" & Guid.NewGuid().ToString("N"))
@@ -221,6 +222,8 @@ Public Class Jobs16_LoadPrintTests
                     End Sub)
                 Run(main, "mnuXMLLoad_Click")
                 Assert.Contains(answers.Texts, Function(t) t.Contains("Загрузка информации из XML-файла формата АСВКБ завершена"))
+                ' The loading settings are read from the database's own rows.
+                Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("TUNER_DATA"))
             End Using
             Assert.Equal(name, CStr(Assert.Single(Rows(db.ConnectionString(), "RESIDENTS_SELECT", "@INN", "7701000017").Rows)("NAMER")))
             Assert.Empty(Rows(db.ConnectionString(), "RESIDENTS_SELECT", "@INN", "7701000117").Rows)
