@@ -110,6 +110,7 @@ Public Class SqlStore
             If name = "PS_ALL_PEREOF" Then Return ChangeUk(args)
             If name = "XML_VBK_MOVE_SELECT" Then Return VbkToMove(args)
             If name = "XML_VBK_CONTRACT_IMPORT" OrElse name = "XML_VBK_CREDIT_IMPORT" Then Return ImportVbk(args)
+            If name = "GTD_INSERT" Then Return GtdInsert(args)
             If name = "TUNER_PATH_SAVE" OrElse name = "TUNER_PATH_SAVE_ALL_BANKS" OrElse name = "TUNER_PATH_SELECT_BY_NAME" Then Return TunerPath(name, args)
             If name = "GRAFIC_FILES_LIST_CHANGE_TYPE_SAVE" OrElse name = "GRAFIC_FILES_CHANGE_TYPE_SAVE" Then Return ChangeTypeSave(name, args)
             Dim listed = Raspred(name, args)
@@ -312,7 +313,7 @@ Public Class SqlStore
     Private Shared ReadOnly NoArgs As New Dictionary(Of String, Object)
 
     ''' <summary>A column the selecting procedures compute, not stored: the days left to D_END (KOL_DAY, 0 without
-    ''' one), the user's mark PR_SELECT (0, none made) or MARK (False, none ticked), the sum of a PD or payment distributed (SUMK_RASP, onto
+    ''' one), the user's mark PR_SELECT (1 for a UK marked for a report in TUNER_REPORTS) or MARK (False, none ticked), the sum of a PD or payment distributed (SUMK_RASP, onto
     ''' refunds SUMK_RASP_VOZV, both SUMK_RASP_ALL) and left (SUMK_OSTATOK), whether a contract is free for a new UK (PR_READY_SELECT) and its last addendum (PR_LAST); any other is NULL.</summary>
     Private Function Computed(column As String, r As Dictionary(Of String, Object)) As Object
         Select Case column.ToUpperInvariant()
@@ -328,7 +329,9 @@ Public Class SqlStore
                 Dim d = Cell(r, "D_END")
                 Return If(TypeOf d Is Date, CInt((DirectCast(d, Date).Date - Today).TotalDays), 0)
             Case "PR_SELECT"
-                Return 0
+                ' A UK the user marked for a report (its PS_ID kept in TUNER_REPORTS), 0 for the others.
+                Dim marks As Table = Nothing
+                Return If(tables.TryGetValue("TUNER_REPORTS", marks) AndAlso Not TypeOf Cell(r, "PS_ID") Is DBNull AndAlso marks.Rows.Any(Function(x) Normal(Cell(x, "PS_ID")) = Normal(Cell(r, "PS_ID"))), 1, 0)
             Case "PR_READY_SELECT"
                 ' A contract is ready to be chosen for a new UK while no UK of its client names it.
                 Dim ps As Table = Nothing
@@ -1133,6 +1136,26 @@ Public Class SqlStore
         Return res
     End Function
 
+    ''' <summary>GTD_INSERT: a DT received from the FTS, kept under its own @GTD_ID (a DT received again replaces it), with
+    ''' the client and UK of the bank whose UK number is @N_PC (0 and 0 when there is none), which it answers.</summary>
+    Private Function GtdInsert(args As List(Of SqlArg)) As CallResult
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#") AndAlso Not IsStatus(a.Name)).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim t As Table = Nothing, ps As Table = Nothing
+        If Not tables.TryGetValue("GTD", t) Then t = New Table()
+        Dim uk = If(tables.TryGetValue("PS", ps), ps.Rows.FirstOrDefault(Function(r) (TypeOf Cell(r, "BANK_ID") Is DBNull OrElse Normal(Cell(r, "BANK_ID")) = Normal(passed("BANK_ID"))) AndAlso
+                                                                   Normal(Cell(r, "N_PS")) = Normal(passed("N_PC"))), Nothing)
+        passed("RESIDENT_ID") = If(uk Is Nothing, CObj(0), Cell(uk, "RESIDENT_ID"))
+        passed("PS_ID") = If(uk Is Nothing, CObj(0), Cell(uk, "PS_ID"))
+        t.Rows.RemoveAll(Function(r) Normal(Cell(r, "BANK_ID")) = Normal(passed("BANK_ID")) AndAlso Normal(Cell(r, "GTD_ID")) = Normal(passed("GTD_ID")))
+        AddRow("GTD", t, New Dictionary(Of String, Object)(passed, StringComparer.OrdinalIgnoreCase))
+        Dim res As New CallResult()
+        Dim rs As New ResultSet()
+        rs.Columns.AddRange({"RC", "RESIDENT_ID", "PS_ID"})
+        rs.Rows.Add(New Object() {0, passed("RESIDENT_ID"), passed("PS_ID")})
+        res.Sets.Add(rs)
+        Return res
+    End Function
+
     ''' <summary>The working folders (table TUNER_PATH: BANK_ID, NAME, PATH). TUNER_PATH_SAVE keeps @PATH under @BANK_ID
     ''' and @NAME (BANK_ID 0: for every bank), TUNER_PATH_SAVE_ALL_BANKS under each bank; TUNER_PATH_SELECT_BY_NAME
     ''' answers the bank's own row of the name, else the one kept for every bank.</summary>
@@ -1252,7 +1275,9 @@ Public Class SqlStore
             Case "OPLATA_LOGIC_CHECK_DOUBLE"
                 v = ""
                 type = New TdsType(TdsType.NVARCHAR, 8000)
-            Case "DEF_RASPRED_OPLATA", "DEF_RASPRED_OPLATA_VOZV", "DEF_RASPRED_PD", "XML_VBK_ZAPROS_DFMVK_DETAILS_GET_ZAPROS_STATUS"
+            Case "DEF_RASPRED_OPLATA", "DEF_RASPRED_OPLATA_VOZV", "DEF_RASPRED_PD"
+                v = DistributionKind(name, args)
+            Case "XML_VBK_ZAPROS_DFMVK_DETAILS_GET_ZAPROS_STATUS"
                 v = 0
             Case Else
                 Return False
@@ -1261,6 +1286,28 @@ Public Class SqlStore
         res.FunctionValue = v
         res.FunctionType = type
         Return True
+    End Function
+
+    ''' <summary>DEF_RASPRED_OPLATA, DEF_RASPRED_OPLATA_VOZV, DEF_RASPRED_PD: what a payment, refund or PD is distributed as:
+    ''' 1 export of goods, 2 export of works and services, 3 import of goods, 4 import of works and services, 0 none. A
+    ''' payment's is the group of its operation code @KODOP in the Bank of Russia's list (10 exported goods, 11 imported
+    ''' goods, 20 exported works and services, 21 imported ones); a PD's is its kind @KODD (01, 02 goods, 03 works and
+    ''' services) with its @DIRECTION, else its contract's kind @VID_KONTR (1 export, 2 import).</summary>
+    Private Shared Function DistributionKind(name As String, args As List(Of SqlArg)) As Integer
+        Dim value = Function(n As String)
+                        Dim a = args.FirstOrDefault(Function(x) x.Name.Equals(n, StringComparison.OrdinalIgnoreCase))
+                        Return If(a Is Nothing OrElse a.Value Is Nothing OrElse IsDBNull(a.Value), "", TdsType.ToText(a.Value).Trim())
+                    End Function
+        If name <> "DEF_RASPRED_PD" Then
+            Dim group = Left(value("KODOP"), 2)
+            Return Array.IndexOf({"10", "20", "11", "21"}, group) + 1
+        End If
+        Dim kind = Left(value("KODD"), 2)
+        Dim direction = If(value("DIRECTION") <> "", value("DIRECTION"), value("VID_KONTR"))
+        If direction <> "1" AndAlso direction <> "2" Then Return 0
+        Dim goods = kind = "01" OrElse kind = "02"
+        If Not goods AndAlso kind <> "03" Then Return 0
+        Return If(goods, 1, 2) + If(direction = "2", 2, 0)
     End Function
 
     Private Shared Function Arg(args As List(Of SqlArg), name As String, position As Integer, Optional otherName As String = Nothing) As Object

@@ -27,6 +27,7 @@ Public Class Jobs06_16_RestTests
                     Sub(f)
                         f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(name)
                         f.gridOplata.CurrentCell = f.gridOplata.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("OPL_ID").Value) = refund).Cells("OPL_ID")
+                        Assert.True(f.btnRaspOpl.Enabled)
                         Run(f, "btnRaspOpl_Click")
                     End Sub)
                 answers.Answer(Of FrmRaspOplataOplata)(

@@ -82,11 +82,12 @@ Public Class Jobs12_MoreTests
     End Sub
 
     ' 12.9 Контроль продления даты завершения у УК с автопролонгацией: the chosen UK are saved as the report's
-    ' selection and the prolongation report is shown.
+    ' selection and the prolongation report is shown; the list filtered again shows the UK chosen.
     <Fact>
     Public Sub Prolongation_SavesTheChosenUkAndShowsTheReport()
         Dim name = "ООО «Пролонгация " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
         Dim ids = NewClientWithUk(name, "12090001/1481/0000/2/1")
+        Dim chosen As Integer() = Nothing
         Dim main = MainWindow()
         Try
             Dim answers = New ModalAnswers()
@@ -98,6 +99,8 @@ Public Class Jobs12_MoreTests
                     f.gridPS.ChooseRow(f.gridPS.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PS_ID").Value) = ids(1)).Index, True)
                     f.RadioBtnView.Checked = True
                     f.btnPrint.PerformClick()
+                    f.BtnFilter.PerformClick()
+                    chosen = f.gridPS.ChosenRowsIndex.Select(Function(i) CInt(f.gridPS.Rows(i).Cells("PS_ID").Value)).ToArray()
                 End Sub)
                 Run(main, "mnuListUKToProlong_Click")
                 Assert.True(answers.Texts.Count = 0, String.Join(" | ", answers.Texts))
@@ -109,5 +112,6 @@ Public Class Jobs12_MoreTests
         End Try
         Dim saved = Rows(db.ConnectionString(), "TUNER_REPORTS_SELECT", "@UID", BCCAS.Current.User.UID, "@REPORT_NAME", "FRMOTCHET_PROLONG")
         Assert.Contains(saved.Rows.Cast(Of DataRow)(), Function(r) CInt(r("PS_ID")) = ids(1) AndAlso CInt(r("RESIDENT_ID")) = ids(0))
+        Assert.Equal({ids(1)}, chosen)
     End Sub
 End Class

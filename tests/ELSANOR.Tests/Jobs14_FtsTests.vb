@@ -78,7 +78,7 @@ Public Class Jobs14_FtsTests
         Dim nPc = "2401" & (nEs Mod 9000 + 1000) & "/1000/0000/2/1"
         Dim inn = "7701234567"
         Dim resident = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Импортёр»", "@NAMER_FOR_LIST", "ООО «Импортёр»")
-        Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", resident, "@N_PS", nPc, "@PS_INN", inn)
+        Dim uk = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", resident, "@N_PS", nPc, "@PS_INN", inn)
         SeedCode("VID_TYPES_SDELKI", "010")
         SeedCode("VID_GTD_RESULT", "10")
         Dim foreign = GtdEs(esDir, nEs, "2000", nPc, inn)
@@ -125,7 +125,9 @@ Public Class Jobs14_FtsTests
         Assert.Equal(nPc, CStr(ourRow("N_PC")))
         ' The DT of the right bank's ES is stored; the other's errors are kept instead.
         Assert.Equal(New String() {}, Rows(db.ConnectionString(), "GTD_ES_ERROR_SELECT", "@GTD_ARJ_FTS_DETAILS_ID", ourRow("GTD_ARJ_FTS_DETAILS_ID")).Rows.Cast(Of DataRow).Select(Function(r) r("KOD").ToString()).ToArray())
-        Assert.Contains(Rows(db.ConnectionString(), "GTD_SELECT").Rows.Cast(Of DataRow), Function(r) r("GTD_ARJ_FTS_DETAILS_ID").ToString() = CStr(ourRow("GTD_ARJ_FTS_DETAILS_ID")))
+        Dim dt = Rows(db.ConnectionString(), "GTD_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("GTD_ARJ_FTS_DETAILS_ID").ToString() = CStr(ourRow("GTD_ARJ_FTS_DETAILS_ID")))
+        ' It goes to the UK of its number and that UK's client.
+        Assert.Equal({resident, uk}, {CInt(dt("RESIDENT_ID")), CInt(dt("PS_ID"))})
         Assert.Equal({"17"}, Rows(db.ConnectionString(), "GTD_ES_ERROR_SELECT", "@GTD_ARJ_FTS_DETAILS_ID", foreignRow("GTD_ARJ_FTS_DETAILS_ID")).Rows.Cast(Of DataRow).Select(Function(r) r("KOD").ToString()).ToArray())
 
         ' Each ES has its receipt in the receipts folder, stored with it; the error is named in the other's receipt.

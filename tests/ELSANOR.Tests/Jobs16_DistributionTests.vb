@@ -60,9 +60,9 @@ Public Class Jobs16_DistributionTests
         End Try
     End Sub
 
-    ' 16.23 Distribution of a payment over PD: the client's payment of 500 chosen in «Распределение платежей»,
-    ' «Распределить» automatically onto both its PD (300 and 400) puts 300 onto the first and only the 200 left onto
-    ' the second; the payment is then fully distributed and the PD stand among those it went to.
+    ' 16.23 Distribution of a payment over PD: the client's payment of 500 for exported goods chosen in «Распределение
+    ' платежей», «Распределить» automatically onto both its PD (300 and 400) puts 300 onto the first and only the 200 left
+    ' onto the second; the payment is then fully distributed and the PD stand among those it went to.
     <Fact>
     Public Sub DistributePayment_AutomaticallyOntoPdUpToThePaymentsRemainder()
         Dim name As String = Nothing
@@ -72,16 +72,18 @@ Public Class Jobs16_DistributionTests
         Dim main = MainWindow()
         Try
             Dim distributed As New Dictionary(Of Integer, Decimal)
-            Dim left As String = Nothing
+            Dim left As String = Nothing, title As String = Nothing
             Using answers = New ModalAnswers()
                 answers.Answer(Of FrmRaspOplata)(
                     Sub(f)
                         f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(name)
                         f.gridOplata.CurrentCell = f.gridOplata.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("OPL_ID").Value) = ids(2)).Cells("OPL_ID")
+                        Assert.True(f.btnRaspPD.Enabled)
                         Run(f, "btnRaspPD_Click")
                     End Sub)
                 answers.Answer(Of FrmRaspOplataSPR_CONFIRM)(
                     Sub(f)
+                        title = f.Text
                         For Each r In f.gridAutoN.Rows.Cast(Of DataGridViewRow).ToList()
                             f.gridAutoN.ChooseRow(r.Index, True)
                         Next
@@ -96,6 +98,8 @@ Public Class Jobs16_DistributionTests
                 Assert.Contains("платёж полностью распределён", answers.Texts(0))
                 Assert.Contains("успешно обработано : 2", answers.Texts(1))
             End Using
+            ' The payment of an operation code of exported goods is distributed as such.
+            Assert.Equal("Распределение Платежа на ПД (Экспорт товаров)", title)
             Assert.Equal(300D, distributed(ids(1)))
             Assert.Equal(200D, distributed(second))
             Assert.Equal(0D, CDec(left))
