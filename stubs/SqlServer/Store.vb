@@ -313,8 +313,8 @@ Public Class SqlStore
     Private Shared ReadOnly NoArgs As New Dictionary(Of String, Object)
 
     ''' <summary>A column the selecting procedures compute, not stored: the days left to D_END (KOL_DAY, 0 without
-    ''' one), the user's mark PR_SELECT (1 for a UK marked for a report in TUNER_REPORTS) or MARK (False, none ticked), the sum of a PD or payment distributed (SUMK_RASP, onto
-    ''' refunds SUMK_RASP_VOZV, both SUMK_RASP_ALL) and left (SUMK_OSTATOK), whether a contract is free for a new UK (PR_READY_SELECT) and its last addendum (PR_LAST); any other is NULL.</summary>
+    ''' one), the user's mark PR_SELECT (1 for a UK marked for a report in TUNER_REPORTS) or MARK, SELECT_FLAG (False, none ticked), the sum of a PD or payment distributed (SUMK_RASP, onto
+    ''' refunds SUMK_RASP_VOZV, both SUMK_RASP_ALL) and left (SUMK_OSTATOK), whether a contract is free for a new UK (PR_READY_SELECT) and its last addendum (PR_LAST), a foreign account's last FNS query (ES_D_CREATE, FNS_REPLY_TYPE); any other is NULL.</summary>
     Private Function Computed(column As String, r As Dictionary(Of String, Object)) As Object
         Select Case column.ToUpperInvariant()
             Case "SUMK_RASP", "SUMK_RASP_PD"
@@ -340,8 +340,13 @@ Public Class SqlStore
                 ' The last addendum of a contract: no row of its DOG_ID with a higher DOG_NPP.
                 Dim dogovor As Table = Nothing
                 Return If(tables.TryGetValue("DOGOVOR", dogovor) AndAlso dogovor.Rows.Any(Function(x) Normal(Cell(x, "DOG_ID")) = Normal(Cell(r, "DOG_ID")) AndAlso Amount(Cell(x, "DOG_NPP")) > Amount(Cell(r, "DOG_NPP"))), 0, 1)
-            Case "MARK"
+            Case "MARK", "SELECT_FLAG"
                 Return False
+            Case "ES_D_CREATE", "FNS_REPLY_TYPE"
+                ' A foreign account's last query to the FNS (PR211 of its SCHET_ID): when it was made and the reply to it.
+                Dim queries As Table = Nothing
+                Dim last = If(tables.TryGetValue("PR211", queries) AndAlso r.ContainsKey("SCHET_ID"), queries.Rows.LastOrDefault(Function(x) Normal(Cell(x, "SCHET_ID")) = Normal(Cell(r, "SCHET_ID"))), Nothing)
+                Return If(last Is Nothing, DBNull.Value, Cell(last, column))
         End Select
         Return Answer(column, Nothing, Nothing, Nothing, NoArgs)
     End Function

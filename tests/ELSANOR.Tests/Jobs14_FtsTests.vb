@@ -380,6 +380,27 @@ Public Class Jobs14_FtsTests
         Assert.Equal(notice, CStr(Rows(db.ConnectionString(), "STAT_ARJ_BANK_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("FILE_ID").ToString() = CStr(id))("KVIT_FILENAME")))
     End Sub
 
+    ' 14.7 Формирование архивных файлов (347-П): the form opens with the archive's number of the day, the next after the
+    ' bank's archives of that day.
+    <Fact>
+    Public Sub StatArchives_OpenWithTheNextNumberOfTheDay()
+        ReadBCCASSET()
+        Dim day = Common.gBaseDate.Date
+        Dim numbers = Rows(db.ConnectionString(), "STAT_ARJ_BANK_SELECT").Rows.Cast(Of DataRow).
+            Where(Function(r) Not IsDBNull(r("DATE_F")) AndAlso CDate(r("DATE_F")).Date = day AndAlso Not IsDBNull(r("NUM_F"))).Select(Function(r) CInt(r("NUM_F")))
+        Dim shown As String = Nothing
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmSTAT_ARJ)(Sub(f) shown = f.tbNUM_F.Text)
+                Run(main, "MnuSTAT_ARJ_Click")
+                Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("Номера файла"))
+            End Using
+        Finally
+            CloseMainWindow()
+        End Try
+        Assert.Equal((numbers.DefaultIfEmpty(0).Max() + 1).ToString(), shown)
+    End Sub
+
     ' 14.14 211-П: Приём справок / квитанций из ФНС России: a certificate of the FNS about an account abroad is read
     ' into its query, and the file is moved into the dated subfolder.
     <Fact>
@@ -469,7 +490,7 @@ Public Class Jobs14_FtsTests
         Dim ps = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", resident, "@N_PS", nPs)
         Dim es = Text.Encoding.GetEncoding(1251).GetBytes("<?xml version=""1.0"" encoding=""windows-1251""?><TRANSPORT><THEADER><RepType>ufts_vbk</RepType></THEADER><N_PS>" & nPs & "</N_PS></TRANSPORT>")
         Rows(db.ConnectionString(), "U172_INFO_INSERT", "@RESIDENT_ID", resident, "@PS_ID", ps, "@NPP", 1, "@N_PS", nPs, "@NAMER", client,
-             "@INFO_DATE", Common.gBaseDate, "@INFO_RESULT", 1, "@SELECT_FLAG", False, "@ES_XML", es)
+             "@INFO_DATE", Common.gBaseDate, "@INFO_RESULT", 1, "@ES_XML", es)
         Dim main = MainWindow()
         Dim kept = {Common.gPathToES172U, Common.gPathProtokol}
         Common.gPathToES172U = esDir

@@ -1,0 +1,83 @@
+' Jobs of groups 3 whose records the database stand-in answered short (notes/verification.md 1.15): a client group
+' its creator edits, a foreign account edited after it was added. Entered through the program's own windows.
+Imports BCCAS.Data
+
+<Collection("Database")>
+Public Class Db2_StandInTests
+    Private ReadOnly db As DatabaseFixture
+
+    Public Sub New(db As DatabaseFixture)
+        Me.db = db
+    End Sub
+
+    ' 3.2 Группы Клиентов Банка: a group added from the register is its creator's; opened again for editing, its
+    ' name and sharing settings stay open to change.
+    <Fact>
+    Public Sub ClientGroups_TheCreatorEditsTheGroupAdded()
+        Dim name = "Группа " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim shown As String = Nothing, sharingOpen = False, nameOpen = False
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmEDIT_GROUP)(
+                Sub(f)
+                    If f.tbGROUP_NAME.Text = "" Then
+                        f.tbGROUP_NAME.Text = name
+                        f.btnSave.PerformClick()
+                    Else
+                        shown = f.tbGROUP_NAME.Text
+                        sharingOpen = f.cbGroupPublic.Enabled
+                        nameOpen = f.tbGROUP_NAME.Enabled
+                    End If
+                End Sub)
+                Run(main, "mnuGroups_Click")
+                Dim register = DirectCast(main.GetMDIForm(MDI.MDIForm.Groups), MDI.IMDI)
+                register.Add()
+                register.Edit()
+            End Using
+        Finally
+            CloseMainWindow()
+        End Try
+        Assert.Equal(name, shown)
+        Assert.True(sharingOpen)
+        Assert.True(nameOpen)
+    End Sub
+
+    ' 3.8 Счета в Банках-нерезидентах: an account added from the list is edited from it; the new bank name is saved.
+    <Fact>
+    Public Sub ForeignAccounts_EditedAfterTheyAreAdded()
+        Dim client = "ООО «Счёт за рубежом " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
+        Dim resident = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", client, "@NAMER_FOR_LIST", client, "@TYPE", "U")
+        Dim opened = 0
+        Dim main = MainWindow()
+        Try
+            FrmMDI_RESIDENTS.RefreshResidents(RowSelect.Down, resident)
+            MDI.SelectDocument(MDI.MDIForm.Residents)
+            Using answers = New ModalAnswers().
+                Answer(Of FrmZARUBEZH_SCHET)(
+                    Sub(f)
+                        f.btnAdd.PerformClick()
+                        f.btnEdit.PerformClick()
+                    End Sub).
+                Answer(Of FrmZARUBEZH_SCHETD)(
+                    Sub(f)
+                        opened += 1
+                        If opened = 1 Then
+                            f.tbNAMEB.Text = "Deutsche Bank AG"
+                            f.cmbKODS.SelectedIndex = f.cmbKODS.FindStringExact("276")
+                            f.tbSWIFT.Text = "DEUTDEFF"
+                            f.tbN_SCHET.Text = "DE89370400440532013001"
+                        Else
+                            f.tbNAMEB.Text = "Commerzbank AG"
+                        End If
+                        f.btnSave.PerformClick()
+                    End Sub)
+                Run(main, "mnuZarubezhSchet_Click")
+            End Using
+        Finally
+            CloseMainWindow()
+        End Try
+        Dim saved = Assert.Single(Rows(db.ConnectionString(), "ZARUBEZH_SCHET_SELECT", "@RESIDENT_ID", resident).Rows)
+        Assert.Equal("Commerzbank AG", saved("NAMEB").ToString())
+    End Sub
+
+End Class
