@@ -250,6 +250,7 @@ Public Class SqlStore
                     End If
             End Select
 
+            If name = "LOG_IN_OUT_SELECT" AndAlso res.Sets.Count > 0 Then CodeNames(res.Sets(0))
             ' An electronic copy's NAME_PATH_URL, as its lists show it: the path or URL, else the name of the file kept here.
             If tableName = "GRAFIC_FILES" AndAlso res.Sets.Count > 0 Then
                 Dim url = res.Sets(0).Columns.IndexOf("NAME_PATH_URL"), p = res.Sets(0).Columns.IndexOf("PATH"), n = res.Sets(0).Columns.IndexOf("NAME_FILE")
@@ -1140,6 +1141,19 @@ Public Class SqlStore
         res.Sets.Add(rs)
         Return res
     End Function
+
+    ''' <summary>The journal of incoming and outgoing documents lists its direction and format by name: a code kept in a
+    ''' column named in LOG_IN_OUT_CODES (COLUMN_NAME, KOD, NAME) is answered as its name.</summary>
+    Private Sub CodeNames(rs As ResultSet)
+        Dim codes As Table = Nothing
+        If Not tables.TryGetValue("LOG_IN_OUT_CODES", codes) Then Return
+        For Each row In rs.Rows
+            For Each c In codes.Rows.Where(Function(x) rs.Columns.Contains(TdsType.ToText(Cell(x, "COLUMN_NAME"))))
+                Dim i = rs.Columns.IndexOf(TdsType.ToText(Cell(c, "COLUMN_NAME")))
+                If Normal(row(i)) = Normal(Cell(c, "KOD")) Then row(i) = Cell(c, "NAME")
+            Next
+        Next
+    End Sub
 
     ''' <summary>GTD_INSERT: a DT received from the FTS, kept under its own @GTD_ID (a DT received again replaces it), with
     ''' the client and UK of the bank whose UK number is @N_PC (0 and 0 when there is none), which it answers.</summary>

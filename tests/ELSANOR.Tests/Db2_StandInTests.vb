@@ -1,5 +1,6 @@
-' Jobs of groups 3 whose records the database stand-in answered short (notes/verification.md 1.15): a client group
-' its creator edits, a foreign account edited after it was added. Entered through the program's own windows.
+' Jobs of group 3 whose records the database stand-in answered short (notes/verification.md 1.5, 1.15): a client
+' group its creator edits, a foreign account edited after it was added, a counterparty's bank from the SWIFT
+' directory. Entered through the program's own windows.
 Imports BCCAS.Data
 
 <Collection("Database")>
@@ -78,6 +79,40 @@ Public Class Db2_StandInTests
         End Try
         Dim saved = Assert.Single(Rows(db.ConnectionString(), "ZARUBEZH_SCHET_SELECT", "@RESIDENT_ID", resident).Rows)
         Assert.Equal("Commerzbank AG", saved("NAMEB").ToString())
+    End Sub
+
+    ' 3.10 Банки Контрагентов: the bank card's look-up in the SWIFT directory fills the bank's name and country from
+    ' the code typed.
+    <Fact>
+    Public Sub CounterpartyBanks_TakeTheBankFromTheSwiftDirectory()
+        Dim client = "ООО «СВИФТ " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
+        Dim resident = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", client, "@NAMER_FOR_LIST", client, "@TYPE", "U")
+        Dim partner = Insert(db.ConnectionString(), "IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", resident, "@NAMEP", "Partner Inc", "@KODS", "840")
+        Dim main = MainWindow()
+        Try
+            FrmMDI_RESIDENTS.RefreshResidents(RowSelect.Down, resident)
+            MDI.SelectDocument(MDI.MDIForm.Residents)
+            Run(main, "mnuPartners_Click")
+            FrmMDI_IN_PART.RefreshInPart(RowSelect.Down, partner, False)
+            MDI.SelectDocument(MDI.MDIForm.InPart)
+            Using answers = New ModalAnswers().
+                Answer(Of FrmEDIT_IN_PART_BANKS)(
+                    Sub(f)
+                        f.tbSWIFT.Text = "CHASUS33"
+                        f.tbnFindSWIFT.PerformClick()
+                        f.btnSave.PerformClick()
+                    End Sub).
+                Answer(Of FrmSWIFT)(Sub(f) f.btnSelect.PerformClick())
+                Run(main, "mnuPartnerBanks_Click")
+                DirectCast(main.GetMDIForm(MDI.MDIForm.InPartBanks), MDI.IMDI).Add()
+            End Using
+        Finally
+            CloseMainWindow()
+        End Try
+        Dim saved = Assert.Single(Rows(db.ConnectionString(), "IN_PART_BANKS_SELECT", "@PARTNER_ID", partner).Rows)
+        Assert.Equal("JPMorgan Chase Bank, N.A.", saved("NAMEB").ToString())
+        Assert.Equal("CHASUS33", saved("SWIFT").ToString())
+        Assert.Equal("840", saved("KODS").ToString())
     End Sub
 
 End Class

@@ -122,11 +122,13 @@ Public Class Jobs10_ECopiesTests
         Assert.Empty(Rows(db.ConnectionString(), "GRAFIC_FILES_SELECT_BY_ID", "@RESIDENT_ID", mine, "@FILES_ID", copy).Rows)
     End Sub
 
-    ' 10.5 Документы → Журнал регистрации входящих и исходящих документов: «Добавить» registers an incoming letter.
+    ' 10.5 Документы → Журнал регистрации входящих и исходящих документов: «Добавить» registers an incoming letter,
+    ' its kind chosen from the list of document kinds; opened again by «Изменить», the card shows it incoming.
     <Fact>
     Public Sub InOutJournal_AddsAnEntry()
         Dim number = "ВХ-" & Guid.NewGuid().ToString("N").Substring(0, 6)
         Dim listed As List(Of String) = Nothing
+        Dim opened = 0, direction = -1
         Dim main = MainWindow()
         Try
             Using answers = New ModalAnswers().
@@ -134,24 +136,29 @@ Public Class Jobs10_ECopiesTests
                     Sub(f)
                         f.btnAdd.PerformClick()
                         listed = f.gridLOG.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("NUMBER_LOG").Value)).ToList()
+                        f.btnEdit.PerformClick()
                     End Sub).
                 Answer(Of FrmLOG_IN_OUTD)(
                     Sub(f)
+                        opened += 1
+                        If opened = 2 Then direction = f.cmbDIRECTION_LOG.SelectedIndex : Return
                         f.cmbDIRECTION_LOG.SelectedIndex = 0
                         f.tbNUMBER_LOG.Text = number
-                        f.cmbNAME_DOC.Text = "Письмо"
+                        f.cmbNAME_DOC.SelectedIndex = f.cmbNAME_DOC.FindStringExact("Письмо")
                         f.tbPRIM.Text = "запрос документов"
                         f.BtnAdd.PerformClick()
                     End Sub)
                 Run(main, "mnuLogInOut_Click")
                 Assert.Contains(answers.Texts, Function(t) t.Contains("Запись добавлена."))
+                Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("пуст"))
             End Using
         Finally
             CloseMainWindow()
         End Try
         Assert.Contains(number, listed)
+        Assert.Equal(0, direction)
         Dim saved = Rows(db.ConnectionString(), "LOG_IN_OUT_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("NUMBER_LOG").ToString() = number)
-        Assert.Equal("1", saved("DIRECTION_LOG").ToString())
+        Assert.Equal("Входящий", saved("DIRECTION_LOG").ToString())
         Assert.Equal("Письмо", saved("NAME_DOC"))
         Assert.Equal("запрос документов", saved("PRIM"))
     End Sub

@@ -457,10 +457,8 @@ Public Class Jobs13_BuildTests
     ' section 1 chosen, one window with the section 1 details of the chosen month opens (none for section 2).
     <Fact>
     Public Sub F665Details_ShowsTheChosenSectionForTheMonth()
-        ' The lines of 0409665 as F665_3_GRAFS_SELECT lists them for all contracts (type 0).
-        Dim line1 = "1010 " & Guid.NewGuid().ToString("N").Substring(0, 6), line2 = "2010 " & Guid.NewGuid().ToString("N").Substring(0, 6)
-        Rows(db.ConnectionString(), "F665_3_GRAFS_INSERT", "@TYPE", "0", "@GRAFA", "1010", "@GRAFA_ALL", line1)
-        Rows(db.ConnectionString(), "F665_3_GRAFS_INSERT", "@TYPE", "0", "@GRAFA", "2010", "@GRAFA_ALL", line2)
+        ' Lines of 0409665 as F665_3_GRAFS_SELECT lists them for all contracts (type 0), of sections 1 and 2.
+        Dim line1 = "Строка 1010", line2 = "Строка 2010"
         Dim offered As New List(Of String), titles As New List(Of String)
         Dim shown As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
         Dim viewerOf = Function() CType(GetType(FrmReportViewer).GetField("Viewer", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), CrystalDecisions.Windows.Forms.CrystalReportViewer)
@@ -488,7 +486,6 @@ Public Class Jobs13_BuildTests
                 f.Dispose()
             Next
             CloseMainWindow()
-            Rows(db.ConnectionString(), "F665_3_GRAFS_DELETE")
         End Try
         Assert.Contains(line1, offered)
         Assert.Contains(line2, offered)
