@@ -111,6 +111,10 @@ Public Class SqlStore
             If name = "XML_VBK_MOVE_SELECT" Then Return VbkToMove(args)
             If name = "XML_VBK_CONTRACT_IMPORT" OrElse name = "XML_VBK_CREDIT_IMPORT" Then Return ImportVbk(args)
             If name = "GTD_INSERT" Then Return GtdInsert(args)
+            If name = "U172_INFO_CHECK_COMPLIANCE" Then Return GasPaymentCheck(args)
+            Dim formed = FormedReport(name, args)
+            If formed IsNot Nothing Then Return formed
+            If name = "VK_INFORMER_UPDATE" OrElse name = "VK_INFORMER_GET_UPDATE_RESULTS" Then Return InformerAnalysis(name, args)
             If name = "TUNER_PATH_SAVE" OrElse name = "TUNER_PATH_SAVE_ALL_BANKS" OrElse name = "TUNER_PATH_SELECT_BY_NAME" Then Return TunerPath(name, args)
             If name = "GRAFIC_FILES_LIST_CHANGE_TYPE_SAVE" OrElse name = "GRAFIC_FILES_CHANGE_TYPE_SAVE" Then Return ChangeTypeSave(name, args)
             Dim listed = Raspred(name, args)
@@ -1154,6 +1158,79 @@ Public Class SqlStore
             Next
         Next
     End Sub
+
+    ''' <summary>The reports 0409665 and 0409664 formed: their calculation (F665_3_CALC_R*, F664_4_CALC_R*,
+    ''' F664_4_FILL_ALL_R_PRINT) is kept as a record of the bank, year, month and decade (table REPORTS_FORMED) and answers
+    ''' as usual (Nothing here); F665_3_CHECK_REPORT and F664_4_CHECK_REPORT answer RC 10 for a period formed, else 0;
+    ''' F665_3_TO_KLIKO names the file of the bank and period as the form names its print file (its content is the
+    ''' database's own).</summary>
+    Private Function FormedReport(name As String, args As List(Of SqlArg)) As CallResult
+        Dim form = If(name.StartsWith("F665_3_"), "F665_3", If(name.StartsWith("F664_4_"), "F664_4", Nothing))
+        If form Is Nothing Then Return Nothing
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim value = Function(k As String) If(passed.ContainsKey(k), Normal(passed(k)), ChrW(0))
+        Dim done As Table = Nothing
+        If Not tables.TryGetValue("REPORTS_FORMED", done) Then done = New Table()
+        Dim rest = name.Substring(form.Length + 1)
+        If Text.RegularExpressions.Regex.IsMatch(rest, "^CALC_R\d+$") OrElse rest = "FILL_ALL_R_PRINT" Then
+            Dim record As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {{"FORM", form}}
+            For Each k In {"BANK_ID", "YEAR", "MONTH", "N_DEC"}
+                record(k) = If(passed.ContainsKey(k), passed(k), DBNull.Value)
+            Next
+            AddRow("REPORTS_FORMED", done, record)
+            Return Nothing
+        End If
+        If rest = "CHECK_REPORT" Then
+            Dim isFormed = done.Rows.Any(Function(r) CStr(r("FORM")) = form AndAlso {"BANK_ID", "YEAR", "MONTH"}.All(Function(k) Normal(Cell(r, k)) = value(k)) AndAlso
+                                             (value("N_DEC") = ChrW(0) OrElse TypeOf Cell(r, "N_DEC") Is DBNull OrElse Normal(Cell(r, "N_DEC")) = value("N_DEC")))
+            Dim res = StatusAnswer(If(isFormed, 10, 0))
+            res.Outputs("RC") = If(isFormed, 10, 0)
+            Return res
+        End If
+        If name = "F665_3_TO_KLIKO" Then
+            Dim res = StatusAnswer(0)
+            res.Outputs("FILENAME") = "F0409665_" & TdsType.ToText(BankRegNumber(passed("BANK_ID"))).Trim().Replace("/", "_") & "_" & TdsType.ToText(passed("YEAR")).Trim() & TdsType.ToText(passed("MONTH")).Trim() & ".txt"
+            res.Outputs("FILE_CONTENT") = DBNull.Value
+            Return res
+        End If
+        Return Nothing
+    End Function
+
+    ''' <summary>U172_INFO_CHECK_COMPLIANCE: the check of a UK's payments for gas (172-У): @INFO_RESULT 1 when the UK @PS_ID
+    ''' has payments credited to the client (DIRECTION 1) from @D_BEG on (all, when not given), else 0; @INFO_RESULT_DETAILS
+    ''' names the payments counted.</summary>
+    Private Function GasPaymentCheck(args As List(Of SqlArg)) As CallResult
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim payments As Table = Nothing
+        If Not tables.TryGetValue("OPLATA", payments) Then payments = New Table()
+        Dim since = If(passed.ContainsKey("D_BEG") AndAlso Not IsDBNull(passed("D_BEG")), CObj(TdsType.ToDate(passed("D_BEG")).Date), Nothing)
+        Dim counted = payments.Rows.Where(Function(r) Normal(Cell(r, "PS_ID")) = Normal(passed("PS_ID")) AndAlso Normal(Cell(r, "DIRECTION")) = "1" AndAlso
+                                              (since Is Nothing OrElse (TypeOf Cell(r, "D_REFER") Is Date AndAlso CDate(Cell(r, "D_REFER")).Date >= CDate(since)))).ToList()
+        Dim res = StatusAnswer(0)
+        res.Outputs("INFO_RESULT") = If(counted.Count > 0, 1, 0)
+        res.Outputs("INFO_RESULT_DETAILS") = "Зачислено платежей по УК: " & counted.Count &
+            String.Concat(counted.Select(Function(r) vbCrLf & TdsType.ToText(Cell(r, "N_REFER")).Trim() & " " & Amount(Cell(r, "SUMK")).ToString("0.00", CultureInfo.InvariantCulture) & " " & TdsType.ToText(Cell(r, "VALK")).Trim()))
+        Return res
+    End Function
+
+    ''' <summary>The currency-control informer's analysis: VK_INFORMER_UPDATE keeps a record of the run for @BANK_ID (table
+    ''' VK_INFORMER_RUNS: its start and finish; the messages it finds are the database's own); VK_INFORMER_GET_UPDATE_RESULTS
+    ''' returns the last run's length in seconds with its finish in @D_FINISH, -1 while the bank has none.</summary>
+    Private Function InformerAnalysis(name As String, args As List(Of SqlArg)) As CallResult
+        Dim bank = Normal(args.First(Function(a) a.Name.Equals("BANK_ID", StringComparison.OrdinalIgnoreCase)).Value)
+        Dim runs As Table = Nothing
+        If Not tables.TryGetValue("VK_INFORMER_RUNS", runs) Then runs = New Table()
+        If name = "VK_INFORMER_UPDATE" Then
+            Dim started = Now
+            AddRow("VK_INFORMER_RUNS", runs, New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {{"BANK_ID", CInt(bank)}, {"D_START", started}, {"D_FINISH", Now}})
+            Return StatusAnswer(0)
+        End If
+        Dim last = runs.Rows.LastOrDefault(Function(r) Normal(Cell(r, "BANK_ID")) = bank)
+        Dim res = StatusAnswer(0)
+        res.Status = If(last Is Nothing, -1, CInt((CDate(last("D_FINISH")) - CDate(last("D_START"))).TotalSeconds))
+        res.Outputs("D_FINISH") = If(last Is Nothing, DBNull.Value, last("D_FINISH"))
+        Return res
+    End Function
 
     ''' <summary>GTD_INSERT: a DT received from the FTS, kept under its own @GTD_ID (a DT received again replaces it), with
     ''' the client and UK of the bank whose UK number is @N_PC (0 and 0 when there is none), which it answers.</summary>

@@ -1,6 +1,6 @@
-' Jobs of group 3 whose records the database stand-in answered short (notes/verification.md 1.5, 1.15): a client
-' group its creator edits, a foreign account edited after it was added, a counterparty's bank from the SWIFT
-' directory. Entered through the program's own windows.
+' Jobs whose records the database stand-in answered short (notes/verification.md 1.5, 1.15, 1.27): a client group
+' its creator edits, a foreign account edited after it was added, a counterparty's bank from the SWIFT directory, the
+' 172-У check of a UK card. Entered through the program's own windows.
 Imports BCCAS.Data
 
 <Collection("Database")>
@@ -113,6 +113,31 @@ Public Class Db2_StandInTests
         Assert.Equal("JPMorgan Chase Bank, N.A.", saved("NAMEB").ToString())
         Assert.Equal("CHASUS33", saved("SWIFT").ToString())
         Assert.Equal("840", saved("KODS").ToString())
+    End Sub
+
+    ' 6.7 UK card, tab «172-У» → «Проверить»: a UK with a payment credited to the client is found compliant, one
+    ' without is not.
+    <Fact>
+    Public Sub GasPaymentCheck_FollowsTheUksPayments()
+        Using jobs As New DocumentJobs(db)
+            Dim paid = Jobs06_UkMoreTests.Registered(jobs, "24040001/1481/0000/1/1")
+            Dim unpaid = Jobs06_UkMoreTests.Registered(jobs, "24040002/1481/0000/1/1")
+            jobs.Insert("OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", paid, "@DIRECTION", "1", "@KODOP", "10100",
+                        "@D_REFER", New Date(2024, 3, 5), "@N_REFER", "17", "@VALK", "840", "@SUMK", 1000D)
+            Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+            Dim results As New List(Of String)
+            For Each uk In {paid, unpaid}
+                frm.Table.CurrentCell = frm.Table.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PS_ID").Value) = uk).Cells("PS_ID")
+                jobs.Driving(Of FrmUK_Contract)(Sub() frm.Edit(),
+                    Sub(card) Jobs06_UkMoreTests.OnCard(card, Sub()
+                                                                  CType(Jobs06_UkMoreTests.Field(card, "cmbVBKSection"), ComboBox).SelectedValue = "172U"
+                                                                  DocumentJobs.Handler(card, "btnU172Check_Click", card, EventArgs.Empty)
+                                                              End Sub))
+                results.Add(jobs.Messages.Last())
+            Next
+            Assert.Contains("ТРЕБОВАНИЯ СОБЛЮДЕНЫ.", results(0))
+            Assert.Contains("ТРЕБОВАНИЯ НЕ СОБЛЮДЕНЫ.", results(1))
+        End Using
     End Sub
 
 End Class

@@ -542,9 +542,11 @@ Public Class Jobs11_CalcReportsTests
         Assert.Equal("Иванов И.И.", GetPrivateIni(gAppName, gBANK_ID.ToString() & "_REPORT_664_OTV_FIO", gBCCASSETFileName))
     End Sub
 
-    ' 11.1 0409665: sections 1-3 calculated for the month and the head of the bank kept as a signatory of 0409665.
+    ' 11.1 0409665: sections 1-3 calculated for the month and the head of the bank kept as a signatory of 0409665; the
+    ' report of the month formed is then shown by «Просмотр».
     <Fact>
     Public Sub F665Report_CalculatesTheMonthAndKeepsTheSignatory()
+        Dim viewers As String() = Nothing
         Dim main = MainWindow()
         Using answers = New ModalAnswers().Answer(Of Frm665_2018)(
             Sub(f)
@@ -561,14 +563,20 @@ Public Class Jobs11_CalcReportsTests
                 f.tbE_TEL.Text = "100-00-00"
                 f.tbD_SIGN.Text = "05.06.2025"
                 f.btnMakeReport.PerformClick()
+                f.btnView.PerformClick()
+                viewers = Application.OpenForms.OfType(Of FrmReportViewer)().Select(Function(v) v.Text).ToArray()
             End Sub)
             Try
                 Run(main, "mnuF665_Click")
             Finally
+                For Each v In Application.OpenForms.OfType(Of FrmReportViewer)().ToList()
+                    v.Dispose()
+                Next
                 CloseMainWindow()
             End Try
             Assert.True(answers.Texts.Count = 1 AndAlso answers.Texts(0).Contains("успешно сформирован"), String.Join(" | ", answers.Texts))
         End Using
+        Assert.Equal({"Отчёт по форме 0409665 за " & MonthName(5) & " 2025 г."}, viewers)
         Dim saved = Rows(db.ConnectionString(), "UPOLNOMB_SELECT", "@FIO", "Кузнецов К.К.")
         Assert.Contains(saved.Rows.Cast(Of DataRow)(), Function(r) CStr(r("PR_665")) = "*")
     End Sub

@@ -53,6 +53,35 @@ Public Class Jobs12_MoreTests
         Assert.True(CBool(saved("STATUS")))
     End Sub
 
+    ' 12.1 Информер валютного контроля → «Выполнить анализ документов ВК»: confirmed twice, the analysis runs; asked
+    ' again, the question tells when the last analysis ran.
+    <Fact>
+    Public Sub Informer_RunsTheAnalysisAndTellsWhenItLastRan()
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers With {.Yes = True}
+                answers.Answer(Of FrmVK_INFORMER)(
+                    Sub(f)
+                        For Each attempt In {1, 2}
+                            f.btnRefresh.PerformClick()
+                            Dim until = Date.Now.AddSeconds(20)
+                            While Not f.btnRefresh.Enabled AndAlso Date.Now < until
+                                Application.DoEvents()
+                            End While
+                        Next
+                    End Sub)
+                Run(main, "mnuInfOpen_Click")
+                Dim asked = answers.Texts.Where(Function(t) t.Contains("запустить процедуру анализа")).ToList()
+                Assert.Equal(2, asked.Count)
+                Assert.Contains("не производился", asked(0))
+                Assert.Contains("Последний анализ документов валютного контроля был выполнен " & Date.Today.ToString("dd.MM.yyyy"), asked(1))
+                Assert.Equal(2, answers.Texts.Where(Function(t) t.Contains("Анализ документов валютного контроля выполнен.")).Count())
+            End Using
+        Finally
+            CloseMainWindow()
+        End Try
+    End Sub
+
     ' 12.2 Предупреждение нарушений → 173-ФЗ ст. 19 ч. 1: «Найти» lists the chosen client's UK and «Печать» hands the
     ' warning report of item 1 with those rows to the viewer.
     <Fact>
