@@ -112,6 +112,7 @@ Public Class SqlStore
             If name = "XML_VBK_CONTRACT_IMPORT" OrElse name = "XML_VBK_CREDIT_IMPORT" Then Return ImportVbk(args)
             If name = "GTD_INSERT" Then Return GtdInsert(args)
             If name = "U172_INFO_CHECK_COMPLIANCE" Then Return GasPaymentCheck(args)
+            If Text.RegularExpressions.Regex.IsMatch(name, "^F664_4_R\d_EXPORT") AndAlso procs.ContainsKey(name) AndAlso procs(name).Table = "" Then Return FiguresNotKept(procs(name))
             Dim formed = FormedReport(name, args)
             If formed IsNot Nothing Then Return formed
             If name = "VK_INFORMER_UPDATE" OrElse name = "VK_INFORMER_GET_UPDATE_RESULTS" Then Return InformerAnalysis(name, args)
@@ -1158,6 +1159,20 @@ Public Class SqlStore
             Next
         Next
     End Sub
+
+    ''' <summary>A report's figures the database computes and keeps (the monthly sections of 0409664, F664_4_R*_EXPORT*) are
+    ''' not kept here: each list of the answer has no rows, each set of totals (every column a sum: TOTAL_*, REST_*, SUM_*)
+    ''' one row of zeros, the sums of no rows.</summary>
+    Private Shared Function FiguresNotKept(info As ProcInfo) As CallResult
+        Dim res As New CallResult()
+        For Each cols In info.Sets
+            Dim rs As New ResultSet()
+            rs.Columns.AddRange(cols)
+            If cols.All(Function(c) c.StartsWith("TOTAL_") OrElse c.StartsWith("REST_") OrElse c.StartsWith("SUM_")) Then rs.Rows.Add(cols.Select(Function(c) CObj(0D)).ToArray())
+            res.Sets.Add(rs)
+        Next
+        Return res
+    End Function
 
     ''' <summary>The reports 0409665 and 0409664 formed: their calculation (F665_3_CALC_R*, F664_4_CALC_R*,
     ''' F664_4_FILL_ALL_R_PRINT) is kept as a record of the bank, year, month and decade (table REPORTS_FORMED) and answers

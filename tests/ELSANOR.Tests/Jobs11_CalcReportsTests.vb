@@ -425,6 +425,36 @@ Public Class Jobs11_CalcReportsTests
         Assert.Contains("""840"","""",""11100"",""20.000"",""70.000"","""","""",""2"",""0"",""1""", lines)
     End Sub
 
+    ' 11.5 0409664 → export to KLIKO, for a month the bank's figures have nothing in: the report is prepared and its
+    ' file written, with the sections' totals of zero.
+    <Fact>
+    Public Sub F664ExportToKliko_WritesAMonthWithoutOperations()
+        Dim folder = Path.Combine(Path.GetTempPath(), "F664_KLIKO_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Dim protocols = gPathProtokol
+        Dim main = MainWindow()
+        gPathProtokol = folder
+        Dim file = Path.Combine(folder, "F6640124.SAV")
+        Using answers = New ModalAnswers With {.Yes = True}
+            answers.Answer(Of Frm664_KLIKO)(
+                Sub(f)
+                    f.cmbYear.Text = "2024"
+                    f.cmbMonth.SelectedIndex = 0
+                    f.tbPath.Text = file
+                    f.btnRun.PerformClick()
+                End Sub)
+            Try
+                Run(main, "mnu664ExportKLIKO_Click")
+            Finally
+                CloseMainWindow()
+                gPathProtokol = protocols
+            End Try
+            Assert.True(answers.Texts.Any(Function(t) t.Contains("Подготовка информации для отчёта по форме 0409664 выполнена")), String.Join(" | ", answers.Texts))
+        End Using
+        Assert.True(IO.File.Exists(file))
+        Directory.Delete(folder, True)
+    End Sub
+
     ' 11.11 0409402 → export to PTK PSD: the marked bank's attributes and the month's exported cells are written to the
     ' exchange file.
     <Fact>
