@@ -113,6 +113,9 @@ Public Class SqlStore
             If name = "GTD_INSERT" Then Return GtdInsert(args)
             If name = "U172_INFO_CHECK_COMPLIANCE" Then Return GasPaymentCheck(args)
             If Text.RegularExpressions.Regex.IsMatch(name, "^F664_4_R\d_EXPORT") AndAlso procs.ContainsKey(name) AndAlso procs(name).Table = "" Then Return FiguresNotKept(procs(name))
+            If name = "VBK_LIST_TO_CB_S102" Then Return ClosedUksToSend(args)
+            ' A VBK logged as sent to the Bank of Russia is stamped with the time it was logged.
+            If name = "SEND_LOG_VBK_4212U_INSERT" AndAlso Not args.Any(Function(a) a.Name.Equals("D_SEND", StringComparison.OrdinalIgnoreCase)) Then args.Add(New SqlArg With {.Name = "D_SEND", .Value = Now})
             Dim formed = FormedReport(name, args)
             If formed IsNot Nothing Then Return formed
             If name = "VK_INFORMER_UPDATE" OrElse name = "VK_INFORMER_GET_UPDATE_RESULTS" Then Return InformerAnalysis(name, args)
@@ -1159,6 +1162,35 @@ Public Class SqlStore
             Next
         Next
     End Sub
+
+    ''' <summary>VBK_LIST_TO_CB_S102: the bank's UK closed from @D_CLOSE_BEG to @D_CLOSE_END, of contracts (@TYPE_PS 0: kind 1-4,
+    ''' 9 in the UK number) or of credit agreements (1), with their client's name; then ARJ_NPP, the next number of the day
+    ''' after the archives logged as sent today (SEND_LOG_VBK_4212U, D_SEND).</summary>
+    Private Function ClosedUksToSend(args As List(Of SqlArg)) As CallResult
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim uk As Table = Nothing, clients As Table = Nothing, sent As Table = Nothing
+        If Not tables.TryGetValue("PS", uk) Then uk = New Table()
+        tables.TryGetValue("RESIDENTS", clients)
+        Dim bank = Normal(passed("BANK_ID"))
+        Dim first = TdsType.ToDate(passed("D_CLOSE_BEG")).Date, last = TdsType.ToDate(passed("D_CLOSE_END")).Date
+        Dim contracts = Normal(passed("TYPE_PS")) = "0"
+        Dim res As New CallResult()
+        Dim rs As New ResultSet()
+        rs.Columns.AddRange(procs("VBK_LIST_TO_CB_S102").Sets(0))
+        For Each r In uk.Rows.Where(Function(x) (TypeOf Cell(x, "BANK_ID") Is DBNull OrElse Normal(Cell(x, "BANK_ID")) = bank) AndAlso TypeOf Cell(x, "D_CLOSE") Is Date AndAlso
+                                        CDate(Cell(x, "D_CLOSE")).Date >= first AndAlso CDate(Cell(x, "D_CLOSE")).Date <= last AndAlso
+                                        "12349".Contains(Mid(TdsType.ToText(Cell(x, "N_PS")), 20, 1)) = contracts)
+            Dim client = If(clients Is Nothing, Nothing, clients.Rows.FirstOrDefault(Function(c) Normal(Cell(c, "RESIDENT_ID")) = Normal(Cell(r, "RESIDENT_ID"))))
+            rs.Rows.Add(rs.Columns.Select(Function(c) If(c = "NAMER" AndAlso client IsNot Nothing, Cell(client, c), Cell(r, c))).ToArray())
+        Next
+        res.Sets.Add(rs)
+        Dim number As New ResultSet()
+        number.Columns.Add("ARJ_NPP")
+        Dim ofToday = If(tables.TryGetValue("SEND_LOG_VBK_4212U", sent), sent.Rows.Where(Function(x) Normal(Cell(x, "BANK_ID")) = bank AndAlso TypeOf Cell(x, "D_SEND") Is Date AndAlso CDate(Cell(x, "D_SEND")).Date = Date.Today), Enumerable.Empty(Of Dictionary(Of String, Object))())
+        number.Rows.Add(New Object() {1 + ofToday.Select(Function(x) CInt(Amount(Cell(x, "ARJ_NPP")))).DefaultIfEmpty(0).Max()})
+        res.Sets.Add(number)
+        Return res
+    End Function
 
     ''' <summary>A report's figures the database computes and keeps (the monthly sections of 0409664, F664_4_R*_EXPORT*) are
     ''' not kept here: each list of the answer has no rows, each set of totals (every column a sum: TOTAL_*, REST_*, SUM_*)

@@ -77,16 +77,17 @@ Public Class Jobs13_BuildTests
         Assert.Equal({2, 0, period(0), period(1), period(2)}, {CInt(logged("REPORT_TYPE")), CInt(logged("VBK_TYPE")), CInt(logged("YEAR")), CInt(logged("MONTH")), CInt(logged("DEKADE"))})
     End Sub
 
-    ' 13.18 6406-У → ВБК (контракты), строка 141: the UK closed in the interval that the list procedure selects is listed;
-    ' its VBK is written, found valid in the protocol and logged with the archive's number of the day; without
-    ' ARJ32.EXE no archive is made. (The credit agreements' item takes the same path.)
+    ' 13.18 6406-У → ВБК (контракты), строка 141: the UK closed on its card in the interval chosen is listed; its VBK is
+    ' written, found valid in the protocol and logged with the archive's next number of the day; without ARJ32.EXE no
+    ' archive is made. (The credit agreements' item takes the same path.)
     <Fact>
     Public Sub VbkLine141_WritesTheClosedUksVbkAndLogsIt()
         Dim nPs As String = Nothing, psID As Integer
         Dim client = ClientWithUk(nPs, psID)
-        Dim closed = Common.gBaseDate.Date
-        Rows(db.ConnectionString(), "VBK_LIST_TO_CB_S102_INSERT", "@TYPE_PS", 0, "@RESIDENT_ID", client, "@PS_ID", psID, "@N_PS", nPs,
-             "@D_PS", New Date(2024, 2, 1), "@D_CLOSE", closed, "@O_CLOSE", "6.1.1", "@ARJ_NPP", 3)
+        Dim closed = New Date(2019, 1, 1).AddDays(New Random().Next(0, 1500))
+        Rows(db.ConnectionString(), "UK_CLOSE", "@PS_ID", psID, "@RESIDENT_ID", client, "@D_CLOSE", closed, "@O_CLOSE", "6.1.1", "@UID", BCCAS.Current.User.UID)
+        Dim number = 1 + Rows(db.ConnectionString(), "SEND_LOG_VBK_4212U_SELECT").Rows.Cast(Of DataRow).
+            Where(Function(r) Not IsDBNull(r("D_SEND")) AndAlso CDate(r("D_SEND")).Date = Date.Today).Select(Function(r) CInt(r("ARJ_NPP"))).DefaultIfEmpty(0).Max()
         Dim protocols = NewFolder()
         Dim listed As New List(Of String)
         Dim written As String = Nothing
@@ -97,6 +98,9 @@ Public Class Jobs13_BuildTests
         Try
             Using answers = New ModalAnswers().Answer(Of FrmSendCB_s102)(
                 Sub(f)
+                    f.tbD_CLOSE_BEG.Text = closed.ToString("dd.MM.yyyy")
+                    f.tbD_CLOSE_END.Text = closed.ToString("dd.MM.yyyy")
+                    f.btnUsl.PerformClick()
                     listed.AddRange(f.gridPS.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("N_PS").FormattedValue)))
                     f.btnGo.PerformClick()
                     written = CStr(f.GetType().GetField("gPathVBK", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
@@ -109,15 +113,14 @@ Public Class Jobs13_BuildTests
             CloseMainWindow()
             Common.gPathProtokol = kept(0)
             Common.gPathCentralBank = kept(1)
-            Rows(db.ConnectionString(), "VBK_LIST_TO_CB_S102_DELETE", "@RESIDENT_ID", client, "@PS_ID", psID)
         End Try
-        Assert.Contains(nPs, listed)
+        Assert.Equal({nPs}, listed.ToArray())
         Dim name = "VBK" & nPs.Substring(0, 8) & "_1000_0000_1_1_1000_0000.xml"
         Assert.Contains("<Pasport>" & nPs & "</Pasport>", File.ReadAllText(Path.Combine(written, name)))
-        Dim protocol = File.ReadAllText(Path.Combine(protocols, "ZVBK" & Format(Common.gBaseDate, "yyyyMMdd") & "_03.TXT"), Text.Encoding.Default)
+        Dim protocol = File.ReadAllText(Path.Combine(protocols, "ZVBK" & Format(Common.gBaseDate, "yyyyMMdd") & "_" & number.ToString("00") & ".TXT"), Text.Encoding.Default)
         Assert.Contains(nPs & "   " & name & "  Соответствует", protocol)
         Dim logged = Rows(db.ConnectionString(), "SEND_LOG_VBK_4212U_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CInt(r("PS_ID")) = psID)
-        Assert.Equal({1, 0, closed.Year, closed.Month, 3}, {CInt(logged("REPORT_TYPE")), CInt(logged("VBK_TYPE")), CInt(logged("YEAR")), CInt(logged("MONTH")), CInt(logged("ARJ_NPP"))})
+        Assert.Equal({1, 0, closed.Year, closed.Month, number}, {CInt(logged("REPORT_TYPE")), CInt(logged("VBK_TYPE")), CInt(logged("YEAR")), CInt(logged("MONTH")), CInt(logged("ARJ_NPP"))})
     End Sub
 
     ' 13.19 4927-У (скрыт) → ВБК (контракты), пункт 14: for the last decade of March 2021 the UK the list procedure selects
