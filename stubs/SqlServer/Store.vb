@@ -137,8 +137,9 @@ Public Class SqlStore
             For Each a In args
                 If Not a.Name.StartsWith("#") Then passed(a.Name) = a.Value
             Next
-            ' The kinds of contracts are read by type (VK.Vid_KontrRead): 0 all, 1 contracts, 2 credit agreements.
-            If name = "VID_KONTR_SELECT" AndAlso passed.ContainsKey("TYPE") AndAlso Normal(passed("TYPE")) = "0" Then passed.Remove("TYPE")
+            ' The kinds of contracts are read by type (VK.Vid_KontrRead): 0 all, 1 contracts, 2 credit agreements (3, 4: NarrowedBy); PS_SELECT @TYPE 0 all.
+            If (name = "VID_KONTR_SELECT" OrElse name = "PS_SELECT") AndAlso passed.ContainsKey("TYPE") AndAlso Normal(passed("TYPE")) = "0" Then passed.Remove("TYPE")
+            Dim narrow = NarrowedBy(name, info, passed)
             ' UK_PERIODIC_GROUPS_DELETE: a UK's editors send its earlier registration records again in full, so all but its
             ' current (last) one are cleared first; so are a credit UK's tranches, repayments and loans.
             If name = "UK_PERIODIC_GROUPS_DELETE" AndAlso passed.ContainsKey("PS_ID") Then
@@ -165,7 +166,7 @@ Public Class SqlStore
 
             Select Case verb
                 Case "SELECT", "SEL"
-                    Dim rows = t.Rows.Where(Function(r) Matches(r, passed, t)).ToList()
+                    Dim rows = t.Rows.Where(Function(r) Matches(r, passed, t) AndAlso narrow(r)).ToList()
                     Dim cols As New List(Of String)
                     If info.Sets.Count > 0 Then cols.AddRange(info.Sets(0))
                     cols.AddRange(t.Columns.Where(Function(c) Not cols.Contains(c, StringComparer.OrdinalIgnoreCase)))
@@ -173,7 +174,7 @@ Public Class SqlStore
                     Dim rs As New ResultSet()
                     rs.Columns.AddRange(cols)
                     For Each r In rows
-                        rs.Rows.Add(cols.Select(Function(c) If(mark IsNot Nothing AndAlso c = "MARK", mark, If(r.ContainsKey(c), Cell(r, c), If(info.Aliases.ContainsKey(c), Cell(r, info.Aliases(c)), Computed(c, r))))).ToArray())
+                        rs.Rows.Add(cols.Select(Function(c) If(mark IsNot Nothing AndAlso c = "MARK", mark, If(Not TypeOf Cell(r, c) Is DBNull, Cell(r, c), If(info.Aliases.ContainsKey(c), Cell(r, info.Aliases(c)), Computed(c, r))))).ToArray())
                     Next
                     res.Sets.Add(rs)
                     current = rows.FirstOrDefault()
@@ -181,8 +182,9 @@ Public Class SqlStore
                 Case "INSERT"
                     current = New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
                     For Each kv In passed
-                        If Not IsStatus(kv.Key) Then current(kv.Key) = kv.Value
+                        If Not IsStatus(kv.Key) Then current(kv.Key) = Typed(kv.Key, kv.Value)
                     Next
+                    If key IsNot Nothing AndAlso key.Contains("+") Then key = key.Split("+"c)(0)
                     If key IsNot Nothing Then
                         Dim max = 0L
                         For Each r In t.Rows
@@ -200,6 +202,7 @@ Public Class SqlStore
                         Dim day = TdsType.ToDate(passed("ES_D_CREATE")).Date
                         current("ES_NO_FOR_DAY") = 1 + t.Rows.Where(Function(r) Not TypeOf Cell(r, "ES_D_CREATE") Is DBNull AndAlso TdsType.ToDate(Cell(r, "ES_D_CREATE")).Date = day).Count()
                     End If
+                    If name = "DOGOVOR_INSERT" Then newKey = ContractVersion(t, current)
                     AddRow(tableName, t, current)
                     If name = "UK_INSERT" AndAlso passed.ContainsKey("D_OFORM_PEREVOD") Then CurrentRegistration(current, passed)
                     ' An earlier record (UK_PEREVOD_INSERT) goes before the UK's current one, which stays its last.
@@ -214,7 +217,7 @@ Public Class SqlStore
                             Case "UPDATE", "SET"
                                 ' @UID names who makes the change, not a value of the row.
                                 For Each kv In passed
-                                    If Not IsStatus(kv.Key) AndAlso Not kv.Key.Equals("UID", StringComparison.OrdinalIgnoreCase) Then r(kv.Key) = kv.Value : AddColumn(t, kv.Key)
+                                    If Not IsStatus(kv.Key) AndAlso Not kv.Key.Equals("UID", StringComparison.OrdinalIgnoreCase) Then r(kv.Key) = Typed(kv.Key, kv.Value) : AddColumn(t, kv.Key)
                                 Next
                                 If name = "UK_UPDATE" AndAlso passed.ContainsKey("D_OFORM_PEREVOD") Then CurrentRegistration(r, passed)
                             Case "DELETE"
@@ -312,7 +315,7 @@ Public Class SqlStore
 
     ''' <summary>A column the selecting procedures compute, not stored: the days left to D_END (KOL_DAY, 0 without
     ''' one), the user's mark PR_SELECT (0, none made) or MARK (False, none ticked), the sum of a PD or payment distributed (SUMK_RASP, onto
-    ''' refunds SUMK_RASP_VOZV, both SUMK_RASP_ALL) and left (SUMK_OSTATOK), whether a contract is free for a new UK (PR_READY_SELECT) and its last addendum (PR_LAST); any other is NULL.</summary>
+    ''' refunds SUMK_RASP_VOZV, both SUMK_RASP_ALL) and left (SUMK_OSTATOK), whether a contract is free for a new UK (PR_READY_SELECT) and its last addendum (PR_LAST); any other as Joined answers it.</summary>
     Private Function Computed(column As String, r As Dictionary(Of String, Object)) As Object
         Select Case column.ToUpperInvariant()
             Case "SUMK_RASP", "SUMK_RASP_PD"
@@ -339,7 +342,7 @@ Public Class SqlStore
             Case "MARK"
                 Return False
         End Select
-        Return Answer(column, Nothing, Nothing, Nothing, NoArgs)
+        Return Joined(column, r)
     End Function
 
     Private Shared Function IsMessage(name As String) As Boolean
@@ -385,6 +388,8 @@ Public Class SqlStore
     Private Shared Function IsKeyRow(r As Dictionary(Of String, Object), passed As Dictionary(Of String, Object), key As String) As Boolean
         ' A key passed as NULL (delete by the journal's filter): the other keys filter, a NULL one skipping its condition.
         Dim byFilter = key IsNot Nothing AndAlso passed.ContainsKey(key) AndAlso TypeOf passed(key) Is DBNull
+        ' A key of parts (a contract's DOG_ID+DOG_NPP): the row of every part passed, all versions when only the first is.
+        If key IsNot Nothing AndAlso key.Contains("+") AndAlso passed.ContainsKey(key.Split("+"c)(0)) Then Return key.Split("+"c).All(Function(k) Not passed.ContainsKey(k) OrElse Normal(Cell(r, k)) = Normal(passed(k)))
         If key IsNot Nothing AndAlso passed.ContainsKey(key) AndAlso Not byFilter Then Return Normal(Cell(r, key)) = Normal(passed(key))
         Dim any = False
         For Each kv In passed
@@ -1196,6 +1201,117 @@ Public Class SqlStore
         Next
         res.Status = CInt(max + 1)
         Return res
+    End Function
+
+    ' ---------------------------------------------------------------- contracts, their kinds and the names joined to a row
+
+    ''' <summary>What a selecting procedure narrows beyond the passed columns (the parameters it reads otherwise are taken
+    ''' out of passed): a line naming a key reads that key's row only (an id of 0, a code '' none: a new UK card, a
+    ''' counterparty without a country); VID_KONTR_SELECT @TYPE 3 and 4 (the contract cards' lists) the kinds that are not
+    ''' credit agreements (TYPE 2); DOGOVOR_SELECT_BY_ID's @VID_KONTR a class (1 contracts, 5 credit agreements); the
+    ''' *_LAST_NPP procedures each contract's last version.</summary>
+    Private Function NarrowedBy(name As String, info As ProcInfo, passed As Dictionary(Of String, Object)) As Func(Of Dictionary(Of String, Object), Boolean)
+        Dim keyValue = If(info.Key <> "" AndAlso Not info.Key.Contains("+") AndAlso passed.ContainsKey(info.Key), passed(info.Key), Nothing)
+        Dim notCredit = name = "VID_KONTR_SELECT" AndAlso passed.ContainsKey("TYPE") AndAlso (Normal(passed("TYPE")) = "3" OrElse Normal(passed("TYPE")) = "4")
+        If notCredit Then passed.Remove("TYPE")
+        Dim credit As Boolean? = Nothing
+        If name = "DOGOVOR_SELECT_BY_ID" AndAlso passed.ContainsKey("VID_KONTR") AndAlso Not TypeOf passed("VID_KONTR") Is DBNull Then
+            credit = IsCredit(passed("VID_KONTR"))
+            passed.Remove("VID_KONTR")
+        End If
+        Dim last = name.EndsWith("_LAST_NPP")
+        Return Function(r) (keyValue Is Nothing OrElse Normal(Cell(r, info.Key)) = Normal(keyValue)) AndAlso
+                           (Not notCredit OrElse Normal(Cell(r, "TYPE")) <> "2") AndAlso
+                           (Not credit.HasValue OrElse IsCredit(Value(r, "VID_KONTR")) = credit.Value) AndAlso
+                           (Not last OrElse CInt(Computed("PR_LAST", r)) = 1)
+    End Function
+
+    ''' <summary>Whether a kind of contract is a credit agreement's (its VID_KONTR row of TYPE 2).</summary>
+    Private Function IsCredit(kind As Object) As Boolean
+        Return Normal(Lookup("VID_KONTR", "KOD", kind, "TYPE")) = "2"
+    End Function
+
+    ''' <summary>DOGOVOR_INSERT: a new contract is version (DOG_NPP) 1 of its new DOG_ID; an addendum, sent with
+    ''' @DOG_ID_ORIGINAL of a kept contract, the next version of that contract. Returns the DOG_ID.</summary>
+    Private Shared Function ContractVersion(t As Table, row As Dictionary(Of String, Object)) As Object
+        Dim original = Normal(Cell(row, "DOG_ID_ORIGINAL"))
+        Dim versions = t.Rows.Where(Function(x) Normal(Cell(x, "DOG_ID")) = original).ToList()
+        If versions.Count > 0 Then row("DOG_ID") = versions(0)("DOG_ID")
+        row("DOG_NPP") = 1 + versions.Select(Function(x) CInt(Amount(Cell(x, "DOG_NPP")))).DefaultIfEmpty(0).Max()
+        Return row("DOG_ID")
+    End Function
+
+    ''' <summary>A key or number column (*_ID, NPP) kept as int when the program passes its text (SQL Server converts).</summary>
+    Private Shared Function Typed(column As String, v As Object) As Object
+        Dim n As Integer
+        If TypeOf v Is String AndAlso (column.EndsWith("_ID", StringComparison.OrdinalIgnoreCase) OrElse column.Equals("NPP", StringComparison.OrdinalIgnoreCase)) AndAlso
+           Integer.TryParse(DirectCast(v, String).Trim(), NumberStyles.None, CultureInfo.InvariantCulture, n) Then Return n
+        Return v
+    End Function
+
+    ''' <summary>The answer column of the first row of a table whose column has the value (NULL when none).</summary>
+    Private Function Lookup(tableName As String, column As String, v As Object, answer As String) As Object
+        Dim t As Table = Nothing
+        If TypeOf v Is DBNull OrElse Not tables.TryGetValue(tableName, t) Then Return DBNull.Value
+        Dim row = t.Rows.FirstOrDefault(Function(x) Normal(Cell(x, column)) = Normal(v))
+        Return If(row Is Nothing, DBNull.Value, Cell(row, answer))
+    End Function
+
+    ''' <summary>A row's column as the selecting procedures answer it: stored, else computed or joined.</summary>
+    Private Function Value(r As Dictionary(Of String, Object), column As String) As Object
+        Dim v = Cell(r, column)
+        Return If(TypeOf v Is DBNull, Computed(column, r), v)
+    End Function
+
+    ''' <summary>The columns of a registered contract (UK) that are those of its contract's version (DOG_ID, DOG_NPP).</summary>
+    Private Shared ReadOnly ContractColumns As String() = {"VID_KONTR", "PARTNER_ID", "N_KONTR", "D_KONTR", "N_DOPSOGL", "D_DOPSOGL", "KVALK", "SUMK",
+        "D_BEGIN", "D_END", "R3_G7", "F2_R3_G8", "F2_R3_G9", "F2_R3_G10", "VID_USLUG", "CHECK_321P", "KONTR_SROK", "PRIZ_PROLONG"}
+
+    ''' <summary>A column a row does not keep that the selecting procedures join: names by code (types of clients, of
+    ''' counterparties and of accounts, countries, currencies, the client's residence), the row's short name for lists, the
+    ''' counterparty's name and country, a UK's contract columns, the last version of a contract (LAST_DOG_NPP) and
+    ''' whether its kind is a contract's (IS_CONTRACT: 1, a credit agreement's 0; a UK's from its contract, else from the
+    ''' kind digit of its number); any other is NULL (RC 0, messages empty).</summary>
+    Private Function Joined(column As String, r As Dictionary(Of String, Object)) As Object
+        Select Case column.ToUpperInvariant()
+            Case "LAST_DOG_NPP"
+                Dim t As Table = Nothing
+                If Not tables.TryGetValue("DOGOVOR", t) OrElse TypeOf Cell(r, "DOG_ID") Is DBNull Then Return DBNull.Value
+                Return t.Rows.Where(Function(x) Normal(Cell(x, "DOG_ID")) = Normal(Cell(r, "DOG_ID"))).Select(Function(x) CInt(Amount(Cell(x, "DOG_NPP")))).DefaultIfEmpty(0).Max()
+            Case "IS_CONTRACT"
+                Dim kind = Value(r, "VID_KONTR")
+                If TypeOf kind Is DBNull AndAlso TdsType.ToText(Cell(r, "N_PS")).Length >= 20 Then kind = TdsType.ToText(Cell(r, "N_PS")).Substring(19, 1)
+                Dim kindType = Lookup("VID_KONTR", "KOD", kind, "TYPE")
+                Return If(TypeOf kindType Is DBNull, DBNull.Value, CObj(If(Normal(kindType) = "2", 0, 1)))
+            Case "NAMER_FOR_LIST"
+                Return If(TdsType.ToText(Cell(r, "NAMER_S")).Trim() <> "", Cell(r, "NAMER_S"), Cell(r, "NAMER"))
+            Case "NAME_TYPE"
+                If r.ContainsKey("TYPE_SCHET_ID") Then Return Lookup("TYPES_SCHETS", "TYPE_SCHET_ID", Cell(r, "TYPE_SCHET_ID"), "NAME_TYPE")
+                Return Lookup(If(r.ContainsKey("PARTNER_ID"), "TYPES_IN_PART", "TYPES_RESIDENTS"), "TYPE", Cell(r, "TYPE"), "NAME_TYPE")
+            Case "NAME_PR_REZ"
+                ' The names the client card gives the codes (FrmRESIDENT.2.vb).
+                Return If(Normal(Cell(r, "PR_REZ")) = "R", "Резидент", If(Normal(Cell(r, "PR_REZ")) = "N", CObj("Нерезидент"), DBNull.Value))
+            Case "NAME_KSTR", "KSTR_NAME"
+                Return Lookup("OKSMT", "KOD", Cell(r, "KSTR"), "NAMES")
+            Case "NAMES", "KODS_NAME"
+                Return Lookup("OKSMT", "KOD", Value(r, "KODS"), "NAMES")
+            Case "NAMEV"
+                Dim code = Value(r, "KVALK")
+                Return Lookup("VALW", "KOD", If(TypeOf code Is DBNull, Cell(r, "KODV"), code), "NAMEV")
+            Case "KODV_NAME"
+                Return Lookup("VALW", "KOD", Cell(r, "KODV"), "NAMEV")
+            Case "NAMEP", "KODS"
+                Return Lookup("IN_PART", "PARTNER_ID", Value(r, "PARTNER_ID"), column)
+            Case "F2_R3_G10___F2_R3_1_G9"
+                Return Value(r, "F2_R3_G10")
+        End Select
+        If ContractColumns.Contains(column.ToUpperInvariant()) AndAlso r.ContainsKey("PS_ID") AndAlso Not TypeOf Cell(r, "DOG_ID") Is DBNull Then
+            Dim t As Table = Nothing
+            Dim version = If(tables.TryGetValue("DOGOVOR", t), t.Rows.FirstOrDefault(Function(x) Normal(Cell(x, "DOG_ID")) = Normal(Cell(r, "DOG_ID")) AndAlso
+                                                                                         (TypeOf Cell(r, "DOG_NPP") Is DBNull OrElse Normal(Cell(x, "DOG_NPP")) = Normal(Cell(r, "DOG_NPP")))), Nothing)
+            If version IsNot Nothing Then Return Cell(version, column)
+        End If
+        Return Answer(column, Nothing, Nothing, Nothing, NoArgs)
     End Function
 
     ' ---------------------------------------------------------------- scalar functions (notes/db.md §1.2, §6)

@@ -48,7 +48,7 @@ Public Class SqlServerTests
             Assert.Equal("ООО «Второй»", dt.Rows(0)("NAMER"))
             Assert.Equal(New Date(2020, 3, 4), dt.Rows(0)("DGREG"))
             Assert.True(dt.Columns.Contains("NAMER_FOR_LIST"))
-            Assert.Equal(DBNull.Value, dt.Rows(0)("NAMER_FOR_LIST"))
+            Assert.Equal("ООО «Второй»", dt.Rows(0)("NAMER_FOR_LIST"))
         End Using
     End Sub
 
