@@ -152,6 +152,7 @@ Partial Public Class FrmOplataD
 #End Region
 
     Private Sub cmbNumSchet_EnabledChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbNumSchet.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         ' A disabled account combo must not keep a stale selection.
         If cmbNumSchet.Enabled = False Then cmbNumSchet.SelectedIndex = -1
     End Sub

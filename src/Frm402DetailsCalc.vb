@@ -431,6 +431,7 @@ Public Class Frm402DetailsCalc
 
 
     Private Sub cmbF402_KODOP_EnabledChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbF402_KODOP.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         ' This also fires when gbR2 is switched on or off. Changing the month or year into or out
         ' of a section-2 period therefore drops any entered operation code.
         cmbF402_KODOP.Text = ""

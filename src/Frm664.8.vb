@@ -682,6 +682,7 @@ Partial Public Class Frm664
     End Sub
 
     Private Sub cmbDec_EnabledChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbDec.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         ' A disabled decade box loses its selection. If a decade was selected, the
         ' SelectedIndexChanged this raises rebuilds the XML name without the "_" + decade suffix.
         If Not Me.cmbDec.Enabled Then

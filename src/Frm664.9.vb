@@ -31,6 +31,7 @@ Partial Public Class Frm664
     ''' period.
     ''' </summary>
     Private Sub tbD_BEG_EnabledChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbD_BEG.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If Not tbD_BEG.Enabled Then tbD_BEG.Text = ""
     End Sub
 
@@ -50,6 +51,7 @@ Partial Public Class Frm664
     ''' Disabling the box clears it, the same as for the start date.
     ''' </summary>
     Private Sub tbD_END_EnabledChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbD_END.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If Not tbD_END.Enabled Then tbD_END.Text = ""
     End Sub
 

@@ -505,6 +505,7 @@ Public Class Frm664DetailsCalc
 
     '-- Процедура обработки события cmbDec EnabledChanged
     Private Sub cmbDec_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbDec.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         ' When the decade box is disabled its selection is cleared, so a stale decade is not
         ' passed as cmbDec.Text.
         If cmbDec.Enabled = False Then cmbDec.SelectedIndex = -1
@@ -566,6 +567,7 @@ Public Class Frm664DetailsCalc
 
     ''======================================================================
     Private Sub tbD_BEG_EnabledChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbD_BEG.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         ' When the period group is disabled the start date is cleared, so leaving interval mode
         ' drops the dates.
         If tbD_BEG.Enabled = False Then tbD_BEG.Text = ""
@@ -583,6 +585,7 @@ Public Class Frm664DetailsCalc
 
     ''======================================================================
     Private Sub tbD_END_EnabledChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbD_END.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         ' When the period group is disabled the end date is cleared.
         If tbD_END.Enabled = False Then tbD_END.Text = ""
     End Sub

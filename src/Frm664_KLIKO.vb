@@ -2296,6 +2296,7 @@ Public Class Frm664_KLIKO
     'Описание : обработка события отключения даты [С]
     '------------------------------------------------------------------------
     Private Sub tbD_BEG_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbD_BEG.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If tbD_BEG.Enabled = False Then
             ' Also fires when DefButton disables grbPeriod for the monthly and decade modes, so
             ' dates from an earlier period run do not survive a change of mode.
@@ -2321,6 +2322,7 @@ Public Class Frm664_KLIKO
     'Описание : обработка события отключения даты [ПО]
     '------------------------------------------------------------------------
     Private Sub tbD_END_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbD_END.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If tbD_END.Enabled = False Then
             ' Same rule as for the start date when grbPeriod is disabled.
             tbD_END.Text = ""
@@ -2347,6 +2349,7 @@ Public Class Frm664_KLIKO
     'Описание : обработка события очистки выбора декады
     '------------------------------------------------------------------------
     Private Sub cmbDec_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbDec.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If cmbDec.Enabled = False Then
             ' Disabling grDec, as DefButton does for the monthly and period modes, also disables
             ' cmbDec and lands here. Clearing the selection empties cmbDec.Text, and that empty

@@ -477,6 +477,7 @@ Partial Public Class Frm664_PTK_PCD
     ''' follows its parent. Leaving period mode therefore clears the start date.
     ''' </summary>
     Private Sub tbD_BEG_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbD_BEG.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If tbD_BEG.Enabled = False Then tbD_BEG.Text = ""
     End Sub
     Private Sub tbD_BEG_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbD_BEG.LostFocus
@@ -493,6 +494,7 @@ Partial Public Class Frm664_PTK_PCD
     ''' well.
     ''' </summary>
     Private Sub tbD_END_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbD_END.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If tbD_END.Enabled = False Then tbD_END.Text = ""
     End Sub
     Private Sub tbD_END_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbD_END.LostFocus

@@ -179,6 +179,7 @@ Partial Public Class FrmDOGOVOR_Contract
     Private Sub cmbKONTR_SROK_EnabledChanged(ByVal sender As Object, _
                                             ByVal e As System.EventArgs) _
                                             Handles cmbKONTR_SROK.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         ' A disabled day count keeps neither value, and the control date box is enabled and
         ' disabled with it.
         If cmbKONTR_SROK.Enabled = False Then

@@ -411,6 +411,7 @@ Public Class FrmDOGOVOR_SALDO
     ByVal sender As System.Object, _
     ByVal e As System.EventArgs) _
     Handles tbDEND_C.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         ' btnPrint reads this text without testing Enabled. Clearing it is what keeps the date
         ' filter off for a single contract.
         If Not tbDEND_C.Enabled Then tbDEND_C.Text = ""
@@ -421,6 +422,7 @@ Public Class FrmDOGOVOR_SALDO
     ByVal sender As System.Object, _
     ByVal e As System.EventArgs) _
     Handles tbDEND_PO.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If Not tbDEND_PO.Enabled Then tbDEND_PO.Text = ""
         btnMonth_DEND_PO.Enabled = tbDEND_PO.Enabled
     End Sub
@@ -479,6 +481,7 @@ Public Class FrmDOGOVOR_SALDO
     ByVal sender As System.Object, _
     ByVal e As System.EventArgs) _
     Handles cmbKodContract.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         ' -1 leaves no type selected. btnPrint sends "0" for the type while the combo is disabled.
         If Not cmbKodContract.Enabled Then cmbKodContract.SelectedIndex = -1
     End Sub
@@ -575,6 +578,7 @@ Public Class FrmDOGOVOR_SALDO
      ByVal sender As System.Object, _
      ByVal e As System.EventArgs) _
      Handles chkNoPS.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         ' btnPrint reads Checked directly, so the box is unchecked here to keep the
         ' unregistered-only filter off for a single contract.
         If Not chkNoPS.Enabled Then chkNoPS.Checked = False

@@ -398,6 +398,7 @@ Public Class FrmDOGOVOR_ZADOL
     Private curDOG_NPP As Integer
     '=================================================================================================================================================
     Private Sub tbDEND_C_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbDEND_C.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         ' A disabled end date is cleared, so the range sent by btnPrint_Click is empty in
         ' single-contract mode.
         If tbDEND_C.Enabled = False Then tbDEND_C.Text = ""
@@ -406,6 +407,7 @@ Public Class FrmDOGOVOR_ZADOL
 
 
     Private Sub tbDEND_PO_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbDEND_PO.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If tbDEND_PO.Enabled = False Then tbDEND_PO.Text = ""
         btnMonth_DEND_PO.Enabled = tbDEND_PO.Enabled
     End Sub
@@ -449,6 +451,7 @@ Public Class FrmDOGOVOR_ZADOL
     End Sub
 
     Private Sub cmbKodContract_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbKodContract.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         ' With no item selected the combo shows nothing. btnPrint_Click sends "0" for a disabled
         ' combo anyway.
         If cmbKodContract.Enabled = False Then cmbKodContract.SelectedIndex = -1
@@ -525,6 +528,7 @@ Public Class FrmDOGOVOR_ZADOL
     End Sub
 
     Private Sub chkNoPS_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkNoPS.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         ' A disabled checkbox is also unchecked, so PS stays empty in single-contract mode.
         If chkNoPS.Enabled = False Then chkNoPS.Checked = False
     End Sub

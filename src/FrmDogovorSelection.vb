@@ -174,6 +174,7 @@ Public Class FrmDogovorSelection
    End Sub
 
    Private Sub cmbVID_KONTR_EnabledChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbVID_KONTR.EnabledChanged
+      If EnabledChangedByForm() Then Exit Sub
       If Not cmbVID_KONTR.Enabled Then
          cmbVID_KONTR.SelectedIndex = 0
       End If

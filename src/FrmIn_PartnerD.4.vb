@@ -227,6 +227,7 @@ Partial Public Class FrmIn_PartnerD
     ''' section, so switching the type or unticking the box discards its entries.
     ''' </summary>
     Private Sub gbAdrLoc_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles gbAdrLoc.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         cmbKODCN0.Text = ""
         cmbKODCN0.SelectedIndex = -1
         cmbOKATO_LOC.Text = ""
@@ -240,6 +241,7 @@ Partial Public Class FrmIn_PartnerD
     End Sub
 
     Private Sub grbCertif321P_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles grbCertif321P.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         ' If cmbKD0 had a selection, clearing it raises its SelectedIndexChanged. That re-runs
         ' CheckEnabledgbAdrPlaceLoc with empty text, so the place-of-stay section closes too.
         cmbKD0.Text = ""
@@ -253,6 +255,7 @@ Partial Public Class FrmIn_PartnerD
     End Sub
 
     Private Sub gbAdrPlaceLoc_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles gbAdrPlaceLoc.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         cmbVD04.Text = ""
         cmbVD04.SelectedIndex = -1
         tbVD05.Text = ""

@@ -141,6 +141,7 @@ FileErr:
     ''' Unchecking the text option discards the typed text.
     ''' </summary>
     Private Sub tbText_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbText.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If tbText.Enabled = False Then
             tbText.Text = ""
         End If

@@ -476,6 +476,7 @@ Partial Public Class FrmLOG_IN_OUTD
     End Sub
 
     Private Sub gbPathToFile_EnabledChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gbPathToFile.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         ' A path entered while no resident was chosen is offered for transfer to the resident's
         ' list once the path box is disabled by choosing a resident.
         If Not gbPathToFile.Enabled AndAlso (cmbResidents.Text.Trim.Length > 0 And tbPathToFile.Text.Trim.Length > 0) Then

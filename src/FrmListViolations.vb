@@ -138,34 +138,42 @@ Public Class FrmListViolations
     ''' unticked.
     ''' </summary>
     Private Sub chk117_1_3_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chk117_1_3.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If chk117_1_3.Enabled = True Then chk117_1_3.Checked = True
     End Sub
 
     Private Sub chk117_2_4_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chk117_2_4.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If chk117_2_4.Enabled = True Then chk117_2_4.Checked = True
     End Sub
 
     Private Sub chk117_3_14_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chk117_3_14.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If chk117_3_14.Enabled = True Then chk117_3_14.Checked = True
     End Sub
 
     Private Sub chk117_3_15_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chk117_3_15.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If chk117_3_15.Enabled = True Then chk117_3_15.Checked = True
     End Sub
 
     Private Sub chk117_4_10_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chk117_4_10.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If chk117_4_10.Enabled = True Then chk117_4_10.Checked = True
     End Sub
 
     Private Sub chk258_2_4_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chk258_2_4.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If chk258_2_4.Enabled = True Then chk258_2_4.Checked = True
     End Sub
 
     Private Sub chk258_2_7_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chk258_2_7.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If chk258_2_7.Enabled = True Then chk258_2_7.Checked = True
     End Sub
 
     Private Sub chk258_2_17_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chk258_2_17.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If chk258_2_17.Enabled = True Then chk258_2_17.Checked = True
     End Sub
 

@@ -197,14 +197,17 @@ Public Class FrmListViolations_PS
     ''' comes up checked, and would be unchecked if the group were disabled again.
     ''' </summary>
     Private Sub chk181_5_7_1_EnabledChanged(sender As Object, e As EventArgs) Handles chk181_5_7_1.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         chk181_5_7_1.Checked = chk181_5_7_1.Enabled
     End Sub
 
     Private Sub chk181_5_7_2_EnabledChanged(sender As Object, e As EventArgs) Handles chk181_5_7_2.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         chk181_5_7_2.Checked = chk181_5_7_2.Enabled
     End Sub
 
     Private Sub chk181_5_7_3_EnabledChanged(sender As Object, e As EventArgs) Handles chk181_5_7_3.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         chk181_5_7_3.Checked = chk181_5_7_3.Enabled
     End Sub
 
@@ -213,6 +216,7 @@ Public Class FrmListViolations_PS
     ''' alone when it is disabled.
     ''' </summary>
     Private Sub chk138_14_2_EnabledChanged(sender As Object, e As EventArgs) Handles chk138_14_2.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If chk138_14_2.Enabled Then chk138_14_2.Checked = True
     End Sub
 
@@ -221,6 +225,7 @@ Public Class FrmListViolations_PS
     End Sub
 
     Private Sub chk138_6_12_1_EnabledChanged(sender As Object, e As EventArgs) Handles chk138_6_12_1.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If chk138_6_12_1.Enabled Then chk138_6_12_1.Checked = True
     End Sub
 
@@ -229,6 +234,7 @@ Public Class FrmListViolations_PS
     End Sub
 
     Private Sub chk138_6_12_4_EnabledChanged(sender As Object, e As EventArgs) Handles chk138_6_12_4.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If chk138_6_12_4.Enabled Then chk138_6_12_4.Checked = True
     End Sub
 
@@ -237,6 +243,7 @@ Public Class FrmListViolations_PS
     End Sub
 
     Private Sub chk138_8_4_EnabledChanged(sender As Object, e As EventArgs) Handles chk138_8_4.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If chk138_8_4.Enabled Then chk138_8_4.Checked = True
     End Sub
 
@@ -245,46 +252,57 @@ Public Class FrmListViolations_PS
     End Sub
 
     Private Sub chk138_8_8_EnabledChanged(sender As Object, e As EventArgs) Handles chk138_8_8.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If chk138_8_8.Enabled Then chk138_8_8.Checked = True
     End Sub
 
     Private Sub chk181_5_10_EnabledChanged(sender As Object, e As EventArgs) Handles chk181_5_10.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         chk181_5_10.Checked = chk181_5_10.Enabled
     End Sub
 
     Private Sub chk181_7_4_EnabledChanged(sender As Object, e As EventArgs) Handles chk181_7_4.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         chk181_7_4.Checked = chk181_7_4.Enabled
     End Sub
 
     Private Sub chk181_7_8_EnabledChanged(sender As Object, e As EventArgs) Handles chk181_7_8.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         chk181_7_8.Checked = chk181_7_8.Enabled
     End Sub
 
     Private Sub chk181_7_9_EnabledChanged(sender As Object, e As EventArgs) Handles chk181_7_9.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         chk181_7_9.Checked = chk181_7_9.Enabled
     End Sub
 
     Private Sub chk181_12_1_EnabledChanged(sender As Object, e As EventArgs) Handles chk181_12_1.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         chk181_12_1.Checked = chk181_12_1.Enabled
     End Sub
 
     Private Sub chk181_5_7_5_EnabledChanged(sender As Object, e As EventArgs) Handles chk181_5_7_5.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         chk181_5_7_5.Checked = chk181_5_7_5.Enabled
     End Sub
 
     Private Sub chk181_5_7_6_EnabledChanged(sender As Object, e As EventArgs) Handles chk181_5_7_6.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         chk181_5_7_6.Checked = chk181_5_7_6.Enabled
     End Sub
 
     Private Sub chk181_5_7_7_EnabledChanged(sender As Object, e As EventArgs) Handles chk181_5_7_7.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         chk181_5_7_7.Checked = chk181_5_7_7.Enabled
     End Sub
 
     Private Sub chk181_5_7_8_EnabledChanged(sender As Object, e As EventArgs) Handles chk181_5_7_8.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         chk181_5_7_8.Checked = chk181_5_7_8.Enabled
     End Sub
 
     Private Sub chk181_10_2_5_EnabledChanged(sender As Object, e As EventArgs) Handles chk181_10_2_5.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         chk181_10_2_5.Checked = chk181_10_2_5.Enabled
     End Sub
 

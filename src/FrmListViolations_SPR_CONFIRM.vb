@@ -207,6 +207,7 @@ Public Class FrmListViolations_SPR_CONFIRM
     ''' today.
     ''' </summary>
     Private Sub chk138_9_2_1_EnabledChanged(sender As Object, e As EventArgs) Handles chk138_9_2_1.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If chk138_9_2_1.Enabled = True Then
             chk138_9_2_1.Checked = True
         End If
@@ -218,6 +219,7 @@ Public Class FrmListViolations_SPR_CONFIRM
     End Sub
 
     Private Sub chk138_9_2_2_EnabledChanged(sender As Object, e As EventArgs) Handles chk138_9_2_2.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If chk138_9_2_2.Enabled = True Then
             chk138_9_2_2.Checked = True
         End If
@@ -228,6 +230,7 @@ Public Class FrmListViolations_SPR_CONFIRM
     End Sub
 
     Private Sub chk138_6_5_4_EnabledChanged(sender As Object, e As EventArgs) Handles chk138_6_5_4.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If chk138_6_5_4.Enabled = True Then
             chk138_6_5_4.Checked = True
         End If
@@ -238,6 +241,7 @@ Public Class FrmListViolations_SPR_CONFIRM
     End Sub
 
     Private Sub chk138_6_5_5_EnabledChanged(sender As Object, e As EventArgs) Handles chk138_6_5_5.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If chk138_6_5_5.Enabled = True Then
             chk138_6_5_5.Checked = True
         End If
@@ -248,6 +252,7 @@ Public Class FrmListViolations_SPR_CONFIRM
     End Sub
 
     Private Sub chk138_6_5_6_EnabledChanged(sender As Object, e As EventArgs) Handles chk138_6_5_6.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If chk138_6_5_6.Enabled = True Then
             chk138_6_5_6.Checked = True
         End If
@@ -258,6 +263,7 @@ Public Class FrmListViolations_SPR_CONFIRM
     End Sub
 
     Private Sub chk138_6_5_7_EnabledChanged(sender As Object, e As EventArgs) Handles chk138_6_5_7.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If chk138_6_5_7.Enabled = True Then
             chk138_6_5_7.Checked = True
         End If
@@ -268,6 +274,7 @@ Public Class FrmListViolations_SPR_CONFIRM
     End Sub
 
     Private Sub chk138_9_7_EnabledChanged(sender As Object, e As EventArgs) Handles chk138_9_7.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If chk138_9_7.Enabled = True Then
             chk138_9_7.Checked = True
         End If
@@ -278,6 +285,7 @@ Public Class FrmListViolations_SPR_CONFIRM
     End Sub
 
     Private Sub chk138_9_8_EnabledChanged(sender As Object, e As EventArgs) Handles chk138_9_8.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If chk138_9_8.Enabled = True Then
             chk138_9_8.Checked = True
         End If
@@ -289,42 +297,51 @@ Public Class FrmListViolations_SPR_CONFIRM
 
 
     Private Sub chk138_9_1_2_EnabledChanged(sender As Object, e As EventArgs) Handles chk138_9_1_2.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If chk138_9_1_2.Enabled = True Then
             chk138_9_1_2.Checked = True
         End If
     End Sub
 
     Private Sub chk181_5_7_5_EnabledChanged(sender As Object, e As EventArgs) Handles chk181_5_7_5.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         ' Disabling the group clears the tick as well, so a disabled 181 box is always sent back
         ' as false.
         chk181_5_7_5.Checked = chk181_5_7_5.Enabled
     End Sub
 
     Private Sub chk181_5_7_6_EnabledChanged(sender As Object, e As EventArgs) Handles chk181_5_7_6.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         chk181_5_7_6.Checked = chk181_5_7_6.Enabled
     End Sub
 
     Private Sub chk181_5_7_7_EnabledChanged(sender As Object, e As EventArgs) Handles chk181_5_7_7.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         chk181_5_7_7.Checked = chk181_5_7_7.Enabled
     End Sub
 
     Private Sub chk181_5_7_8_EnabledChanged(sender As Object, e As EventArgs) Handles chk181_5_7_8.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         chk181_5_7_8.Checked = chk181_5_7_8.Enabled
     End Sub
 
     Private Sub chk181_8_2_1_EnabledChanged(sender As Object, e As EventArgs) Handles chk181_8_2_1.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         chk181_8_2_1.Checked = chk181_8_2_1.Enabled
     End Sub
 
     Private Sub chk181_8_2_2_EnabledChanged(sender As Object, e As EventArgs) Handles chk181_8_2_2.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         chk181_8_2_2.Checked = chk181_8_2_2.Enabled
     End Sub
 
     Private Sub chk181_8_7_EnabledChanged(sender As Object, e As EventArgs) Handles chk181_8_7.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         chk181_8_7.Checked = chk181_8_7.Enabled
     End Sub
 
     Private Sub chk181_8_8_EnabledChanged(sender As Object, e As EventArgs) Handles chk181_8_8.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         chk181_8_8.Checked = chk181_8_8.Enabled
     End Sub
 

@@ -297,12 +297,14 @@ Partial Public Class FrmListViolations_SVO_OPLATA
     ''' handlers below follow the same rule.
     ''' </summary>
     Private Sub chk138_3_10_EnabledChanged(sender As Object, e As EventArgs) Handles chk138_3_10.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If chk138_3_10.Enabled = True Then chk138_3_10.Checked = True
     End Sub
     Private Sub btnHelp_138_3_15_Click(sender As Object, e As EventArgs) Handles btnHelp_138_3_15.Click
         ViewHelp("138_3_15.htm")
     End Sub
     Private Sub chk138_3_15_EnabledChanged(sender As Object, e As EventArgs) Handles chk138_3_15.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If chk138_3_15.Enabled = True Then chk138_3_15.Checked = True
     End Sub
     ''' <summary>
@@ -312,12 +314,14 @@ Partial Public Class FrmListViolations_SVO_OPLATA
         ViewHelp("138_2_3.htm")
     End Sub
     Private Sub chk138_2_3_EnabledChanged(sender As Object, e As EventArgs) Handles chk138_2_3.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If chk138_2_3.Enabled = True Then chk138_2_3.Checked = True
     End Sub
     Private Sub btnHelp_138_2_5_Click(sender As Object, e As EventArgs) Handles btnHelp_138_2_5.Click
         ViewHelp("138_2_5.htm")
     End Sub
     Private Sub chk138_2_5_EnabledChanged(sender As Object, e As EventArgs) Handles chk138_2_5.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If chk138_2_5.Enabled = True Then chk138_2_5.Checked = True
     End Sub
     ''' <summary>
@@ -328,66 +332,77 @@ Partial Public Class FrmListViolations_SVO_OPLATA
         ViewHelp("138_2_9.htm")
     End Sub
     Private Sub chk138_2_9_EnabledChanged(sender As Object, e As EventArgs) Handles chk138_2_9.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If chk138_2_9.Enabled = True Then chk138_2_9.Checked = True
     End Sub
     Private Sub btnHelp_138_3_8_Click(sender As Object, e As EventArgs) Handles btnHelp_138_3_8.Click
         ViewHelp("138_3_8.htm")
     End Sub
     Private Sub chk138_3_8_EnabledChanged(sender As Object, e As EventArgs) Handles chk138_3_8.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If chk138_3_8.Enabled = True Then chk138_3_8.Checked = True
     End Sub
     Private Sub btnHelp_138_6_5_1_Click(sender As Object, e As EventArgs) Handles btnHelp_138_6_5_1.Click
         ViewHelp("138_6_5_1.htm")
     End Sub
     Private Sub chk138_6_5_1_EnabledChanged(sender As Object, e As EventArgs) Handles chk138_6_5_1.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If chk138_6_5_1.Enabled = True Then chk138_6_5_1.Checked = True
     End Sub
     Private Sub btnHelp_138_6_5_2_Click(sender As Object, e As EventArgs) Handles btnHelp_138_6_5_2.Click
         ViewHelp("138_6_5_2.htm")
     End Sub
     Private Sub chk138_6_5_2_EnabledChanged(sender As Object, e As EventArgs) Handles chk138_6_5_2.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If chk138_6_5_2.Enabled = True Then chk138_6_5_2.Checked = True
     End Sub
     Private Sub btnHelp_138_6_5_3_Click(sender As Object, e As EventArgs) Handles btnHelp_138_6_5_3.Click
         ViewHelp("138_6_5_3.htm")
     End Sub
     Private Sub chk138_6_5_3_EnabledChanged(sender As Object, e As EventArgs) Handles chk138_6_5_3.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If chk138_6_5_3.Enabled = True Then chk138_6_5_3.Checked = True
     End Sub
     Private Sub btnHelp_138_11_10_Click(sender As Object, e As EventArgs) Handles btnHelp_138_11_10.Click
         ViewHelp("138_11_10.htm")
     End Sub
     Private Sub chk138_11_10_EnabledChanged(sender As Object, e As EventArgs) Handles chk138_11_10.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If chk138_11_10.Enabled = True Then chk138_11_10.Checked = True
     End Sub
     Private Sub btnHelp_138_12_5_Click(sender As Object, e As EventArgs) Handles btnHelp_138_12_5.Click
         ViewHelp("138_12_5.htm")
     End Sub
     Private Sub chk138_12_5_EnabledChanged(sender As Object, e As EventArgs) Handles chk138_12_5.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If chk138_12_5.Enabled = True Then chk138_12_5.Checked = True
     End Sub
     Private Sub btnHelp_138_12_6_Click(sender As Object, e As EventArgs) Handles btnHelp_138_12_6.Click
         ViewHelp("138_12_6.htm")
     End Sub
     Private Sub chk138_12_6_EnabledChanged(sender As Object, e As EventArgs) Handles chk138_12_6.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If chk138_12_6.Enabled = True Then chk138_12_6.Checked = True
     End Sub
     Private Sub btnHelp_138_16_3_Click(sender As Object, e As EventArgs) Handles btnHelp_138_16_3.Click
         ViewHelp("138_16_3.htm")
     End Sub
     Private Sub chk138_16_3_EnabledChanged(sender As Object, e As EventArgs) Handles chk138_16_3.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If chk138_16_3.Enabled = True Then chk138_16_3.Checked = True
     End Sub
     Private Sub btnHelp_138_2_6_Click(sender As Object, e As EventArgs) Handles btnHelp_138_2_6.Click
         ViewHelp("138_2_6.htm")
     End Sub
     Private Sub chk138_2_6_EnabledChanged(sender As Object, e As EventArgs) Handles chk138_2_6.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If chk138_2_6.Enabled = True Then chk138_2_6.Checked = True
     End Sub
     Private Sub btnHelp_138_3_11_Click(sender As Object, e As EventArgs) Handles btnHelp_138_3_11.Click
         ViewHelp("138_3_11.htm")
     End Sub
     Private Sub chk138_3_11_EnabledChanged(sender As Object, e As EventArgs) Handles chk138_3_11.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If chk138_3_11.Enabled = True Then chk138_3_11.Checked = True
     End Sub
     ''' <summary>
@@ -396,47 +411,61 @@ Partial Public Class FrmListViolations_SVO_OPLATA
     ''' the same rule.
     ''' </summary>
     Private Sub chk181_2_1_EnabledChanged(sender As Object, e As EventArgs) Handles chk181_2_1.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         chk181_2_1.Checked = chk181_2_1.Enabled
     End Sub
     Private Sub chk181_2_20_EnabledChanged(sender As Object, e As EventArgs) Handles chk181_2_20.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         chk181_2_20.Checked = chk181_2_20.Enabled
     End Sub
     Private Sub chk181_2_22_EnabledChanged(sender As Object, e As EventArgs) Handles chk181_2_22.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         chk181_2_22.Checked = chk181_2_22.Enabled
     End Sub
     Private Sub chk181_2_23_EnabledChanged(sender As Object, e As EventArgs) Handles chk181_2_23.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         chk181_2_23.Checked = chk181_2_23.Enabled
     End Sub
     Private Sub chk181_2_24_EnabledChanged(sender As Object, e As EventArgs) Handles chk181_2_24.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         chk181_2_24.Checked = chk181_2_24.Enabled
     End Sub
 
     Private Sub chk181_5_7_1_EnabledChanged(sender As Object, e As EventArgs) Handles chk181_5_7_1.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         chk181_5_7_1.Checked = chk181_5_7_1.Enabled
     End Sub
     Private Sub chk181_5_7_2_EnabledChanged(sender As Object, e As EventArgs) Handles chk181_5_7_2.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         chk181_5_7_2.Checked = chk181_5_7_2.Enabled
     End Sub
     Private Sub chk181_5_7_3_EnabledChanged(sender As Object, e As EventArgs) Handles chk181_5_7_3.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         chk181_5_7_3.Checked = chk181_5_7_3.Enabled
     End Sub
     Private Sub chk181_5_7_4_EnabledChanged(sender As Object, e As EventArgs) Handles chk181_5_7_4.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         chk181_5_7_4.Checked = chk181_5_7_4.Enabled
     End Sub
 
     Private Sub chk181_10_4_EnabledChanged(sender As Object, e As EventArgs) Handles chk181_10_4.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         chk181_10_4.Checked = chk181_10_4.Enabled
     End Sub
     Private Sub chk181_10_5_EnabledChanged(sender As Object, e As EventArgs) Handles chk181_10_5.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         chk181_10_5.Checked = chk181_10_5.Enabled
     End Sub
     Private Sub chk181_10_11_EnabledChanged(sender As Object, e As EventArgs) Handles chk181_10_11.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         chk181_10_11.Checked = chk181_10_11.Enabled
     End Sub
     Private Sub chk181_10_13_EnabledChanged(sender As Object, e As EventArgs) Handles chk181_10_13.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         chk181_10_13.Checked = chk181_10_13.Enabled
     End Sub
     Private Sub chk181_14_2_EnabledChanged(sender As Object, e As EventArgs) Handles chk181_14_2.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         chk181_14_2.Checked = chk181_14_2.Enabled
     End Sub
     Private Sub btnHelp_181_2_1_Click(sender As Object, e As EventArgs) Handles btnHelp_181_2_1.Click

@@ -40,9 +40,11 @@ Partial Public Class FrmListViolations_SVO_OPLATA
     ''' does not re-enter itself, but it does raise CheckedChanged.
     ''' </summary>
     Private Sub chk79_1_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chk79_1.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         chk79_1.Checked = chk79_1.Enabled
     End Sub
     Private Sub chk79_2_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chk79_2.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         chk79_2.Checked = chk79_2.Enabled
     End Sub
 
@@ -56,12 +58,15 @@ Partial Public Class FrmListViolations_SVO_OPLATA
     ''' This follows the same rule as the 79 boxes: enabling ticks the box and disabling unticks it.
     ''' </summary>
     Private Sub chk2433_3_V_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chk2433_3_V.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         chk2433_3_V.Checked = chk2433_3_V.Enabled
     End Sub
     Private Sub chk2433_4_A_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chk2433_4_A.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         chk2433_4_A.Checked = chk2433_4_A.Enabled
     End Sub
     Private Sub chk1681_1_B_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chk1681_1_B.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         chk1681_1_B.Checked = chk1681_1_B.Enabled
     End Sub
     Private Sub btnHelp_2433_3_V_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnHelp_2433_3_V.Click

@@ -163,11 +163,13 @@ Partial Public Class FrmOplataD
     End Sub
 
     Private Sub tbBUILD_USLUG_EnabledChanged(sender As Object, e As EventArgs) Handles tbPRIM1.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         ' A disabled note never keeps text, so nothing stale stays behind it.
         If tbPRIM1.Enabled = False Then tbPRIM1.Text = ""
     End Sub
 
     Private Sub tbBUILDSITE_USLUG_EnabledChanged(sender As Object, e As EventArgs) Handles tbPRIM2.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If tbPRIM2.Enabled = False Then tbPRIM2.Text = ""
     End Sub
 
@@ -471,6 +473,7 @@ Partial Public Class FrmOplataD
     '=========================================================================
 #Region "Дополнительные реквизиты"
     Private Sub cmbKONTR_SROK_EnabledChanged(sender As Object, e As EventArgs) Handles cmbKONTR_SROK.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         ' Disabling clears both the deadline and its date. The date field always follows the
         ' combo's enabled state.
         If cmbKONTR_SROK.Enabled = False Then

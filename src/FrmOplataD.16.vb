@@ -114,6 +114,7 @@ Partial Public Class FrmOplataD
   ''' derived from the PRIZ_138 index and payment date; a result of 0 clears the selection.
   ''' </summary>
   Private Sub btnTuningKODOP_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnTuningKODOP.EnabledChanged
+    If EnabledChangedByForm() Then Exit Sub
     If Me.btnTuningKODOP.Enabled = False Then
       Dim DefDate As String = ""
       DefDate = VK.DefProvDate(Me.cmbPRIZ_138.SelectedIndex, Me.tbD_REFER.Text.Trim)
@@ -361,6 +362,7 @@ Partial Public Class FrmOplataD
   End Sub
 
   Private Sub tbPRIM_USL_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbPRIM_USL.EnabledChanged
+    If EnabledChangedByForm() Then Exit Sub
     If Me.tbPRIM_USL.Enabled = False Then
       Me.tbPRIM_USL.Text = ""
     End If
@@ -442,6 +444,7 @@ Partial Public Class FrmOplataD
   End Sub
 
   Private Sub cmbPRIM_KODS_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbPRIM_KODS.EnabledChanged
+    If EnabledChangedByForm() Then Exit Sub
     If Me.cmbPRIM_KODS.Enabled = False Then
       Me.cmbPRIM_KODS.SelectedIndex = -1
     End If
@@ -471,6 +474,7 @@ Partial Public Class FrmOplataD
   ''' chkKOR_CheckedChanged.
   ''' </summary>
   Private Sub chkKOR_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkKOR.EnabledChanged
+    If EnabledChangedByForm() Then Exit Sub
     If Me.chkKOR.Enabled = False Then
       Me.chkKOR.Checked = False
     End If
@@ -484,6 +488,7 @@ Partial Public Class FrmOplataD
   End Sub
 
   Private Sub tbD_OZHID_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbD_OZHID.EnabledChanged
+    If EnabledChangedByForm() Then Exit Sub
     If Me.tbD_OZHID.Enabled = False Then
       Me.tbD_OZHID.Text = ""
     End If
@@ -620,6 +625,7 @@ Partial Public Class FrmOplataD
 
 #Region "Page CORrektirovki 2"
   Private Sub tbD_IZM_FOR_KOR_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbD_IZM_FOR_KOR.EnabledChanged
+    If EnabledChangedByForm() Then Exit Sub
     If Me.tbD_IZM_FOR_KOR.Enabled = False Then
       Me.tbD_IZM_FOR_KOR.Text = ""
     End If
@@ -641,6 +647,7 @@ Partial Public Class FrmOplataD
   End Sub
 
   Private Sub cmbPRIZ_REASON_KOR_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbPRIZ_REASON_KOR.EnabledChanged
+    If EnabledChangedByForm() Then Exit Sub
     If Me.cmbPRIZ_REASON_KOR.Enabled = False Then
       Me.cmbPRIZ_REASON_KOR.SelectedIndex = -1
     End If
@@ -679,6 +686,7 @@ Partial Public Class FrmOplataD
   End Sub
 
   Private Sub tbD_SPR_DR_BANK_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbD_SPR_DR_BANK.EnabledChanged
+    If EnabledChangedByForm() Then Exit Sub
     If Me.tbD_SPR_DR_BANK.Enabled = False Then
       Me.tbD_SPR_DR_BANK.Text = ""
     End If

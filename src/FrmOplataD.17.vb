@@ -151,6 +151,7 @@ Partial Public Class FrmOplataD
     End Sub
 
     Private Sub tbD_KONTR_OTHER_EnabledChanged(sender As Object, e As EventArgs) Handles tbD_KONTR_OTHER.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         ' A disabled field never keeps a value. The same pattern is used for the other
         ' EnabledChanged handlers in this form.
         If tbD_KONTR_OTHER.Enabled = False Then tbD_KONTR_OTHER.Text = ""
@@ -181,6 +182,7 @@ Partial Public Class FrmOplataD
     End Sub
 
     Private Sub tbN_KONTR_OTHER_EnabledChanged(sender As Object, e As EventArgs) Handles tbN_KONTR_OTHER.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If tbN_KONTR_OTHER.Enabled = False Then tbN_KONTR_OTHER.Text = ""
     End Sub
 
@@ -192,6 +194,7 @@ Partial Public Class FrmOplataD
     End Sub
 
     Private Sub chkPRIZ_FIX_EnabledChanged(sender As Object, e As EventArgs) Handles chkPRIZ_FIX.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If chkPRIZ_FIX.Enabled = False Then chkPRIZ_FIX.Checked = False
     End Sub
 
@@ -306,6 +309,7 @@ Partial Public Class FrmOplataD
     End Sub
 
     Private Sub tbPRIM_INN_DOLG_EnabledChanged(sender As Object, e As EventArgs) Handles tbPRIM_INN_DOLG.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If tbPRIM_INN_DOLG.Enabled = False Then tbPRIM_INN_DOLG.Text = ""
     End Sub
 
@@ -324,6 +328,7 @@ Partial Public Class FrmOplataD
     End Sub
 
     Private Sub cmbPRIM_KODS_DOLG_EnabledChanged(sender As Object, e As EventArgs) Handles cmbPRIM_KODS_DOLG.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If cmbPRIM_KODS_DOLG.Enabled = False Then cmbPRIM_KODS_DOLG.SelectedIndex = -1
     End Sub
 
@@ -445,6 +450,7 @@ Partial Public Class FrmOplataD
     End Function
 
     Private Sub tbN_KOR_EnabledChanged(sender As Object, e As EventArgs) Handles tbN_KOR.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If tbN_KOR.Enabled = False Then tbN_KOR.Text = ""
     End Sub
 
@@ -464,6 +470,7 @@ Partial Public Class FrmOplataD
     End Sub
 
     Private Sub tbD_AVANS_EnabledChanged(sender As Object, e As EventArgs) Handles tbD_AVANS.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If tbD_AVANS.Enabled = False Then tbD_AVANS.Text = ""
     End Sub
 
@@ -571,6 +578,7 @@ Partial Public Class FrmOplataD
     End Sub
 
     Private Sub chkPR_NO_DOCUMENTS_EnabledChanged(sender As Object, e As EventArgs) Handles chkPR_NO_DOCUMENTS.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If chkPR_NO_DOCUMENTS.Enabled = False Then chkPR_NO_DOCUMENTS.Checked = False
     End Sub
 

@@ -244,6 +244,7 @@ Partial Public Class FrmOplata_VBKD
 #Region "tbD_OZHID"
 
     Private Sub tbD_OZHID_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbD_OZHID.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         ' Disabling clears the date, so a value the user can no longer see or edit is not kept.
         If tbD_OZHID.Enabled = False Then
             tbD_OZHID.Text = ""
@@ -320,6 +321,7 @@ Partial Public Class FrmOplata_VBKD
 
 #Region "cmbKODS_IN_BANK"
     Private Sub cmbKODS_IN_BANK_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbKODS_IN_BANK.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         ' Disabling also clears and disables the name combo. Enabling does not re-enable it, so
         ' tbN_PS_TextChanged turns both on explicitly.
         If cmbKODS_IN_BANK.Enabled = False Then

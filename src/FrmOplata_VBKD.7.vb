@@ -201,6 +201,7 @@ Partial Public Class FrmOplata_VBKD
     ''' Disabling the field always empties it, so a date hidden by the rules above is never kept.
     ''' </summary>
     Private Sub tbD_AVANS_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbD_AVANS.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If Not tbD_AVANS.Enabled Then tbD_AVANS.Text = ""
     End Sub
 
@@ -215,6 +216,7 @@ Partial Public Class FrmOplata_VBKD
     ''' The correction number is emptied whenever the field is disabled.
     ''' </summary>
     Private Sub tbN_KOR_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbN_KOR.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If Not tbN_KOR.Enabled Then
             tbN_KOR.Text = ""
         End If

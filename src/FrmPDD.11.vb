@@ -515,6 +515,7 @@ Partial Public Class FrmPDD
     ''' this handler.
     ''' </summary>
     Private Sub tbD_IZM_FOR_KOR_EnabledChanged(sender As Object, e As EventArgs) Handles tbD_IZM_FOR_KOR.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         '22,07,2024
         If tbD_IZM_FOR_KOR.Enabled = False Then
             tbD_IZM_FOR_KOR.Text = ""

@@ -26,6 +26,7 @@ Partial Public Class FrmPDD
 
     End Sub
     Private Sub chkPR_NOT_CALC_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkPR_NOT_CALC.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If chkPR_NOT_CALC.Enabled = False Then
             chkPR_NOT_CALC.Checked = False
         End If
@@ -56,6 +57,7 @@ Partial Public Class FrmPDD
     End Sub
 
     Private Sub chkPR_NOT_SALDO_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkPR_NOT_SALDO.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If chkPR_NOT_SALDO.Enabled = False Then
             chkPR_NOT_SALDO.Checked = False
         End If
@@ -126,6 +128,7 @@ Partial Public Class FrmPDD
     ''' handlers that clear their control.
     ''' </summary>
     Private Sub chkPR_911_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkPR_911.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If chkPR_911.Enabled = False Then
             chkPR_911.Checked = False
         End If
@@ -142,6 +145,7 @@ Partial Public Class FrmPDD
     End Sub
 
     Private Sub chkPR_134_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkPR_134.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If chkPR_134.Enabled = False Then
             chkPR_134.Checked = False
         End If
@@ -256,6 +260,7 @@ Partial Public Class FrmPDD
     End Sub
 
     Private Sub tbD_PRED_STAT_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbD_PRED_STAT.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If tbD_PRED_STAT.Enabled = False Then
             tbD_PRED_STAT.Text = ""
         End If
@@ -308,6 +313,7 @@ Partial Public Class FrmPDD
     ''' be kept while the group is off.
     ''' </summary>
     Private Sub gb168T_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles gb168T.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If gb168T.Enabled = False Then
             tbD_VVOZ_TOV.Text = ""
             tbD_PRED_TAX.Text = ""
@@ -361,6 +367,7 @@ Partial Public Class FrmPDD
     End Sub
 
     Private Sub tbN_KOR_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbN_KOR.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If tbN_KOR.Enabled = False Then
             tbN_KOR.Text = ""
         End If

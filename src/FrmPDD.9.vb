@@ -479,6 +479,7 @@ Partial Public Class FrmPDD
     ''' Disabling the code clears both the code and the date, so no stale control term stays behind.
     ''' </summary>
     Private Sub cmbKONTR_SROK_EnabledChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbKONTR_SROK.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         tbD_KONTR_SROK.Enabled = cmbKONTR_SROK.Enabled
         If cmbKONTR_SROK.Enabled = False Then
             cmbKONTR_SROK.Text = ""

@@ -86,12 +86,14 @@ Partial Public Class FrmPS_Contract
     ''' Clears on disable so a hidden value cannot outlive the re-registration number it depends on.
     ''' </summary>
     Private Sub tbD_CLOSE_DR_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbD_CLOSE_DR.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If Not tbD_CLOSE_DR.Enabled Then
             tbD_CLOSE_DR.Text = ""
         End If
     End Sub
 
     Private Sub cmbSALDO_VALK_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbSALDO_VALK.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If Not cmbSALDO_VALK.Enabled Then
             cmbSALDO_VALK.Text = ""
             tbSALDO_VALK.Text = ""
@@ -99,6 +101,7 @@ Partial Public Class FrmPS_Contract
     End Sub
 
     Private Sub tbSALDO_SUMK_DR_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbSALDO_SUMK_DR.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If Not tbSALDO_SUMK_DR.Enabled Then
             tbSALDO_SUMK_DR.Text = ""
         End If

@@ -306,6 +306,7 @@ Partial Public Class FrmPS_Credit
     ''' number.
     ''' </summary>
     Private Sub tbD_CLOSE_DR_EnabledChanged(sender As Object, e As EventArgs) Handles tbD_CLOSE_DR.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If tbD_CLOSE_DR.Enabled = False Then
             tbD_CLOSE_DR.Text = ""
         End If

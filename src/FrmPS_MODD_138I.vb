@@ -639,6 +639,7 @@ Public Class FrmPS_MODD_138I
     End Sub
 
     Private Sub cbD_SIGN_EQ_D_BEGIN_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbD_SIGN_EQ_D_BEGIN.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         ' A disabled checkbox is always unchecked, so it can never send a stale 1.
         If Not cbD_SIGN_EQ_D_BEGIN.Enabled Then cbD_SIGN_EQ_D_BEGIN.Checked = False
     End Sub

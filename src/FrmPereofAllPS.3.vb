@@ -388,6 +388,7 @@ Partial Public Class FrmPereofAllPS
     End Sub
 
     Private Sub cbD_SIGN_EQ_D_BEGIN_EnabledChanged(sender As Object, e As EventArgs) Handles cbD_SIGN_EQ_D_BEGIN.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         ' Unchecking on disable keeps the rule that the box is checked only when a signing date
         ' exists.
         If cbD_SIGN_EQ_D_BEGIN.Enabled = False Then cbD_SIGN_EQ_D_BEGIN.Checked = False

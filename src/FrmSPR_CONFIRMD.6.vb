@@ -582,6 +582,7 @@ Partial Public Class FrmSPR_CONFIRMD
     End Sub
 
     Private Sub cmbKONTR_SROK_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbKONTR_SROK.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         tbD_KONTR_SROK.Enabled = cmbKONTR_SROK.Enabled
         If cmbKONTR_SROK.Enabled = False Then
             cmbKONTR_SROK.Text = ""

@@ -568,6 +568,7 @@ Partial Public Class FrmSPR_CONFIRMD_138I
     End Sub
 
     Private Sub chkPR_NOT_CALC_EnabledChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkPR_NOT_CALC.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         ' Clearing the check when the box is disabled keeps a hidden flag out of the contract-sum
         ' check, where a checked box skips the check and sends '*'.
         If Not chkPR_NOT_CALC.Enabled Then
@@ -613,6 +614,7 @@ Partial Public Class FrmSPR_CONFIRMD_138I
         End If
     End Sub
     Private Sub cmbKONTR_SROK_EnabledChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbKONTR_SROK.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         tbD_KONTR_SROK.Enabled = cmbKONTR_SROK.Enabled
         ' Clearing the code as well as the date keeps a disabled field from holding a value.
         If Not cmbKONTR_SROK.Enabled Then

@@ -49,6 +49,7 @@ Partial Public Class FrmSPR_CONFIRMD_138I
     ''' A disabled checkbox never stays ticked.
     ''' </summary>
     Private Sub chkPR_NOT_SALDO_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkPR_NOT_SALDO.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If Not Me.chkPR_NOT_SALDO.Enabled Then
             Me.chkPR_NOT_SALDO.Checked = False
         End If
@@ -125,6 +126,7 @@ Partial Public Class FrmSPR_CONFIRMD_138I
     ''' locking the fields through SetDTFieldsReadOnly also drops this flag from it.
     ''' </summary>
     Private Sub chkPR_911_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkPR_911.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If Not Me.chkPR_911.Enabled Then
             Me.chkPR_911.Checked = False
         End If
@@ -139,6 +141,7 @@ Partial Public Class FrmSPR_CONFIRMD_138I
         MakePrimVBK()
     End Sub
     Private Sub chkPR_134_EnabledChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkPR_134.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If Not Me.chkPR_134.Enabled Then
             Me.chkPR_134.Checked = False
         End If
@@ -208,6 +211,7 @@ Partial Public Class FrmSPR_CONFIRMD_138I
     ''' Cleared on disable so a locked field never keeps a date.
     ''' </summary>
     Private Sub tbD_PRED_STAT_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbD_PRED_STAT.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If Not Me.tbD_PRED_STAT.Enabled Then
             Me.tbD_PRED_STAT.Text = ""
         End If
@@ -257,6 +261,7 @@ Partial Public Class FrmSPR_CONFIRMD_138I
     ''' returns an empty string in that state.
     ''' </summary>
     Private Sub gb168T_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles gb168T.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If Not gb168T.Enabled Then
             Me.tbD_VVOZ_TOV.Text = ""
             Me.tbD_PRED_TAX.Text = ""
@@ -312,6 +317,7 @@ Partial Public Class FrmSPR_CONFIRMD_138I
     ''' Cleared on disable in the same way for the correction number.
     ''' </summary>
     Private Sub tbN_KOR_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbN_KOR.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If tbN_KOR.Enabled = False Then
             tbN_KOR.Text = ""
         End If

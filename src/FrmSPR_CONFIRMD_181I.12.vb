@@ -88,6 +88,7 @@ Partial Public Class FrmSPR_CONFIRMD_181I
     ''' later.
     ''' </summary>
     Private Sub tbSUMP_OZHID_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbSUMP_OZHID.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If Me.tbSUMP_OZHID.Enabled = False Then
             Me.tbSUMP_OZHID.Text = ""
         End If
@@ -108,6 +109,7 @@ Partial Public Class FrmSPR_CONFIRMD_181I
         FormatInputSum(Me.tbSUMP_OZHID, 16)
     End Sub
     Private Sub tbSUMK_OZHID_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbSUMK_OZHID.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If Me.tbSUMK_OZHID.Enabled = False Then
             Me.tbSUMK_OZHID.Text = ""
         End If
@@ -159,6 +161,7 @@ Partial Public Class FrmSPR_CONFIRMD_181I
     ''' Disabling the flag also clears it, so a hidden setting cannot stay on.
     ''' </summary>
     Private Sub chkPR_NOT_SALDO_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkPR_NOT_SALDO.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If Me.chkPR_NOT_SALDO.Enabled = False Then
             Me.chkPR_NOT_SALDO.Checked = False
         End If
@@ -224,6 +227,7 @@ Partial Public Class FrmSPR_CONFIRMD_181I
     ''' Unchecking here raises CheckedChanged, which rebuilds the combined note.
     ''' </summary>
     Private Sub chkPR_911_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkPR_911.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If Me.chkPR_911.Enabled = False Then
             Me.chkPR_911.Checked = False
         End If
@@ -237,6 +241,7 @@ Partial Public Class FrmSPR_CONFIRMD_181I
         MakePrimVBK()
     End Sub
     Private Sub chkPR_134_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkPR_134.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If Me.chkPR_134.Enabled = False Then
             Me.chkPR_134.Checked = False
         End If
@@ -306,6 +311,7 @@ Partial Public Class FrmSPR_CONFIRMD_181I
     ''' Disabling the group clears all of its dates, and so the deadline computed from them.
     ''' </summary>
     Private Sub gb168T_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles gb168T.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If Me.gb168T.Enabled = False Then
             Me.tbD_VVOZ_TOV.Text = ""
             Me.tbD_PRED_TAX.Text = ""

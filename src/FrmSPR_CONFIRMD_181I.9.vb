@@ -550,6 +550,7 @@ Partial Public Class FrmSPR_CONFIRMD_181I
     End Sub
 
     Private Sub chkPR_NOT_CALC_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkPR_NOT_CALC.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         ' Clearing the box when it is disabled keeps a hidden flag from going to
         ' SPR_CONFIRM_CHECK_SUMK as '*' and from skipping the sum check.
         If chkPR_NOT_CALC.Enabled = False Then

@@ -516,6 +516,7 @@ Partial Public Class FrmSPR_CONFIRM_VBKD
 #Region " tbD_OZHID "
 
     Private Sub tbD_OZHID_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbD_OZHID.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         ' A disabled expected date is always emptied, so no hidden date stays in the field after
         ' the sign or the code changes.
         If Me.tbD_OZHID.Enabled = False Then

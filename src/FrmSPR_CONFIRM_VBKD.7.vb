@@ -193,6 +193,7 @@ Partial Public Class FrmSPR_CONFIRM_VBKD
 
 #Region "Признак не использовать в расчётах форм ВБК"
     Private Sub chkPR_NOT_CALC_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkPR_NOT_CALC.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If Not chkPR_NOT_CALC.Enabled Then chkPR_NOT_CALC.Checked = False
     End Sub
 #End Region
@@ -208,6 +209,7 @@ Partial Public Class FrmSPR_CONFIRM_VBKD
 #Region "Признак не использовать в расчетах форм сальдо"
 
     Private Sub chkPR_NOT_SALDO_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkPR_NOT_SALDO.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If Not chkPR_NOT_SALDO.Enabled Then chkPR_NOT_SALDO.Checked = False
     End Sub
 
@@ -276,6 +278,7 @@ Partial Public Class FrmSPR_CONFIRM_VBKD
     End Sub
 
     Private Sub chkPR_911_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkPR_911.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If Not chkPR_911.Enabled Then chkPR_911.Checked = False
     End Sub
 
@@ -294,6 +297,7 @@ Partial Public Class FrmSPR_CONFIRM_VBKD
     End Sub
 
     Private Sub chkPR_134_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkPR_134.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If Not chkPR_134.Enabled Then chkPR_134.Checked = False
     End Sub
 
@@ -320,6 +324,7 @@ Partial Public Class FrmSPR_CONFIRM_VBKD
 #End Region
 
     Private Sub tbN_KOR_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbN_KOR.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If Not tbN_KOR.Enabled Then
             tbN_KOR.Text = ""
         End If

@@ -270,6 +270,7 @@ Partial Public Class FrmSPR_VAL_OPRD_138I
     End Sub
 
     Private Sub tbD_IZM_FOR_KOR_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbD_IZM_FOR_KOR.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         ' A field that is disabled never keeps a value.
         If Me.tbD_IZM_FOR_KOR.Enabled = False Then
             Me.tbD_IZM_FOR_KOR.Text = ""
@@ -516,6 +517,7 @@ Partial Public Class FrmSPR_VAL_OPRD_138I
     End Sub
 
     Private Sub tbN_KOR_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbN_KOR.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If Me.tbN_KOR.Enabled = False Then
             Me.tbN_KOR.Text = ""
         End If
@@ -533,6 +535,7 @@ Partial Public Class FrmSPR_VAL_OPRD_138I
     End Sub
 
     Private Sub tbD_AVANS_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbD_AVANS.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If Me.tbD_AVANS.Enabled = False Then
             Me.tbD_AVANS.Text = ""
         End If
@@ -577,6 +580,7 @@ Partial Public Class FrmSPR_VAL_OPRD_138I
     End Function
 
     Private Sub tbD_SPR_DR_BANK_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbD_SPR_DR_BANK.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If Me.tbD_SPR_DR_BANK.Enabled = False Then
             Me.tbD_SPR_DR_BANK.Text = ""
         End If

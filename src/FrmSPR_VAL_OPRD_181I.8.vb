@@ -192,6 +192,7 @@ Partial Public Class FrmSPR_VAL_OPRD_181I
 #Region "tbD_IZM_FOR_KOR"
 
     Private Sub tbD_IZM_FOR_KOR_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbD_IZM_FOR_KOR.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If tbD_IZM_FOR_KOR.Enabled = False Then
             tbD_IZM_FOR_KOR.Text = ""
         End If
@@ -221,6 +222,7 @@ Partial Public Class FrmSPR_VAL_OPRD_181I
 #Region "cmbPRIZ_REASON_KOR"
 
     Private Sub cmbPRIZ_REASON_KOR_EnabledChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbPRIZ_REASON_KOR.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If cmbPRIZ_REASON_KOR.Enabled = False Then
             cmbPRIZ_REASON_KOR.SelectedIndex = -1
         End If
@@ -448,6 +450,7 @@ Partial Public Class FrmSPR_VAL_OPRD_181I
 #Region "tbN_KOR"
 
     Private Sub tbN_KOR_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbN_KOR.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If tbN_KOR.Enabled = False Then
             tbN_KOR.Text = ""
         End If
@@ -498,6 +501,7 @@ Partial Public Class FrmSPR_VAL_OPRD_181I
     ''' same clear-on-disable rule.
     ''' </summary>
     Private Sub tbD_SPR_DR_BANK_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbD_SPR_DR_BANK.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If tbD_SPR_DR_BANK.Enabled = False Then
             tbD_SPR_DR_BANK.Text = ""
         End If
@@ -610,6 +614,7 @@ Partial Public Class FrmSPR_VAL_OPRD_181I
 
 #Region "tbD_AVANS"
     Private Sub tbD_AVANS_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbD_AVANS.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If tbD_AVANS.Enabled = False Then
             tbD_AVANS.Text = ""
         End If

@@ -706,6 +706,7 @@ Public Class FrmSet_Rekv_PD
    ''' btnMonth always follows the same state.
    ''' </summary>
    Private Sub tbValue_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbValue.EnabledChanged
+      If EnabledChangedByForm() Then Exit Sub
       If tbValue.Enabled = False Then
          tbValue.Text = ""
       Else

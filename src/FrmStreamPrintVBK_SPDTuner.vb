@@ -794,6 +794,7 @@ Public Class FrmStreamPrintVBK_SPDTuner
     ''' near its end.
     ''' </summary>
     Private Sub tbUID_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbUID.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If Not tbUID.Enabled Then
             tbUID.Text = ""
         End If

@@ -739,6 +739,7 @@ Public Class FrmTunerUVED_ALL_173_19_1
     ''' short-name item is unchecked.
     ''' </summary>
     Private Sub tbNameRText_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbNameRText.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If tbNameRText.Enabled = False Then
             tbNameRText.Text = ""
         End If
@@ -758,6 +759,7 @@ Public Class FrmTunerUVED_ALL_173_19_1
     ''' Unchecking the short-name item disables the text box, which also clears the fallback text.
     ''' </summary>
     Private Sub rbtnNameRText_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbtnNameRText.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If rbtnNameRText.Enabled = False Then
             tbNameRText.Enabled = False
         End If

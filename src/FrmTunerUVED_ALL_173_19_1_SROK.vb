@@ -744,6 +744,7 @@ Public Class FrmTunerUVED_ALL_173_19_1_SROK
     End Sub
 
     Private Sub tbNameRText_EnabledChanged(sender As Object, e As System.EventArgs) Handles tbNameRText.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         ' Switching to the full name or unchecking the item discards the custom text. An empty
         ' saved value then means the full name.
         If Not tbNameRText.Enabled Then tbNameRText.Text = ""
@@ -762,6 +763,7 @@ Public Class FrmTunerUVED_ALL_173_19_1_SROK
     End Sub
 
     Private Sub rbtnNameRText_EnabledChanged(sender As Object, e As System.EventArgs) Handles rbtnNameRText.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         ' When the item is unchecked, both radios are disabled and the text box follows, which
         ' also clears it. Re-enabling the radios leaves the box as the radios' CheckedChanged sets
         ' it.

@@ -748,6 +748,7 @@ Public Class FrmTunerUVED_ALL_173_19_1_SROK_DETAILS
 	End Sub
 
 	Private Sub tbNameRText_EnabledChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbNameRText.EnabledChanged
+		If EnabledChangedByForm() Then Exit Sub
 		If tbNameRText.Enabled = False Then
 			tbNameRText.Text = ""
 		End If
@@ -772,6 +773,7 @@ Public Class FrmTunerUVED_ALL_173_19_1_SROK_DETAILS
 	''' its text through tbNameRText_EnabledChanged.
 	''' </summary>
 	Private Sub rbtnNameRText_EnabledChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtnNameRText.EnabledChanged
+		If EnabledChangedByForm() Then Exit Sub
 		If rbtnNameRText.Enabled = False Then
 			tbNameRText.Enabled = False
 		End If

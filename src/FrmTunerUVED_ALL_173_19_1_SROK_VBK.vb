@@ -685,6 +685,7 @@ Public Class FrmTunerUVED_ALL_173_19_1_SROK_VBK
   End Sub
 
   Private Sub tbNameRText_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbNameRText.EnabledChanged
+    If EnabledChangedByForm() Then Exit Sub
     ' Turning the custom name option off, or disabling the item, discards the typed name text.
     If tbNameRText.Enabled = False Then
       tbNameRText.Text = ""
@@ -708,6 +709,7 @@ Public Class FrmTunerUVED_ALL_173_19_1_SROK_VBK
   ''' the custom text box.
   ''' </summary>
   Private Sub rbtnNameRText_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbtnNameRText.EnabledChanged
+    If EnabledChangedByForm() Then Exit Sub
     If rbtnNameRText.Enabled = False Then
       tbNameRText.Enabled = False
     End If

@@ -574,6 +574,7 @@ Public Class FrmTunerUVED_ALL_DT
     ''' name is chosen.
     ''' </summary>
     Private Sub tbNameRText_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbNameRText.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If tbNameRText.Enabled = False Then
             tbNameRText.Text = ""
         End If
@@ -594,6 +595,7 @@ Public Class FrmTunerUVED_ALL_DT
     ''' well.
     ''' </summary>
     Private Sub rbtnNameRText_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbtnNameRText.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If rbtnNameRText.Enabled = False Then
             tbNameRText.Enabled = False
         End If

@@ -942,6 +942,7 @@ Public Class FrmTunerUVED_ALL_ENDPS
     End Sub
 
     Private Sub tbNameRText_EnabledChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbNameRText.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         ' The cleared text is what gets saved, and an empty NAMER_TEXT reloads as the full-name
         ' option.
         If tbNameRText.Enabled = False Then tbNameRText.Text = ""
@@ -962,6 +963,7 @@ Public Class FrmTunerUVED_ALL_ENDPS
     End Sub
 
     Private Sub rbtnNameRText_EnabledChanged(sender As Object, e As EventArgs) Handles rbtnNameRText.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         ' Disabling the box clears it through tbNameRText_EnabledChanged. So unchecking the
         ' short-name item discards any typed fallback text.
         If rbtnNameRText.Enabled = False Then tbNameRText.Enabled = False

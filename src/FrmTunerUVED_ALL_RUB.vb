@@ -741,6 +741,7 @@ Public Class FrmTunerUVED_ALL_RUB
     ''' Disabling the box clears it, and that raises TextChanged, which rebuilds the preview.
     ''' </summary>
     Private Sub tbNameRText_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbNameRText.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If Not Me.tbNameRText.Enabled Then
             Me.tbNameRText.Text = ""
         End If
@@ -761,6 +762,7 @@ Public Class FrmTunerUVED_ALL_RUB
     End Sub
 
     Private Sub rbtnNameRText_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbtnNameRText.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If Not Me.rbtnNameRText.Enabled Then
             Me.tbNameRText.Enabled = False
         End If

@@ -773,6 +773,7 @@ Public Class FrmTunerUVED_ALL_STAT
     ''' saved text is non-empty.
     ''' </summary>
     Private Sub tbNameRText_EnabledChanged(sender As Object, e As EventArgs) Handles tbNameRText.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If tbNameRText.Enabled = False Then
             tbNameRText.Text = ""
         End If
@@ -796,6 +797,7 @@ Public Class FrmTunerUVED_ALL_STAT
     ''' box too. The text box then clears its own text.
     ''' </summary>
     Private Sub rbtnNameRText_EnabledChanged(sender As Object, e As EventArgs) Handles rbtnNameRText.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If rbtnNameRText.Enabled = False Then
             tbNameRText.Enabled = False
         End If

@@ -724,6 +724,7 @@ Public Class FrmTunerUVED_ALL_VAL
     End Sub
 
     Private Sub tbNameRText_EnabledChanged(sender As Object, e As System.EventArgs) Handles tbNameRText.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         ' Disabling the box drops its text. Switching to the full-name option therefore saves an
         ' empty text, and the next load reads that as the full-name choice.
         If tbNameRText.Enabled = False Then
@@ -745,6 +746,7 @@ Public Class FrmTunerUVED_ALL_VAL
     End Sub
 
     Private Sub rbtnNameRText_EnabledChanged(sender As System.Object, e As System.EventArgs) Handles rbtnNameRText.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         ' Unchecking the short-name part disables the text box, which in turn clears its text.
         If rbtnNameRText.Enabled = False Then
             tbNameRText.Enabled = False

@@ -671,6 +671,7 @@ Label_exit:
     ''' Switching to the full name option discards the typed text.
     ''' </summary>
     Private Sub tbNameRText_EnabledChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbNameRText.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If tbNameRText.Enabled = False Then
             tbNameRText.Text = ""
         End If
@@ -691,6 +692,7 @@ Label_exit:
     ''' cleared as well.
     ''' </summary>
     Private Sub rbtnNameRText_EnabledChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtnNameRText.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If rbtnNameRText.Enabled = False Then
             tbNameRText.Enabled = False
         End If

@@ -724,6 +724,7 @@ Public Class FrmTunerUVED_NO_VIOLATIONS
     End Sub
 
     Private Sub tbNameRText_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbNameRText.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         ' Clearing here keeps UVED_NO_VIOLATIONS_TEXT empty whenever the full-name option is in
         ' effect.
         If tbNameRText.Enabled = False Then
@@ -742,6 +743,7 @@ Public Class FrmTunerUVED_NO_VIOLATIONS
     End Sub
 
     Private Sub rbtnNameRText_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbtnNameRText.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         ' Unchecking the name item disables the radio buttons. This also disables, and so clears,
         ' the custom text.
         If rbtnNameRText.Enabled = False Then

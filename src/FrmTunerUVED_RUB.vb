@@ -839,6 +839,7 @@ Public Class FrmTunerUVED_RUB
     ''' ReadTunerFileName relies on that to pick the radio button.
     ''' </summary>
     Private Sub tbNameRText_EnabledChanged(sender As Object, e As EventArgs) Handles tbNameRText.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If tbNameRText.Enabled = False Then
             tbNameRText.Text = ""
         End If
@@ -859,6 +860,7 @@ Public Class FrmTunerUVED_RUB
     ''' then clears itself.
     ''' </summary>
     Private Sub rbtnNameRText_EnabledChanged(sender As Object, e As EventArgs) Handles rbtnNameRText.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If rbtnNameRText.Enabled = False Then
             tbNameRText.Enabled = False
         End If

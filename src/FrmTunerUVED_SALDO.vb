@@ -716,6 +716,7 @@ Public Class FrmTunerUVED_SALDO
     End Sub
 
     Private Sub tbNameRText_EnabledChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbNameRText.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
 
         ' Clearing on disable means a hidden free text is saved as empty. ReadTunerFileName treats
         ' an empty UVED_SALDO_NAMER_TEXT as the full-name option.
@@ -736,6 +737,7 @@ Public Class FrmTunerUVED_SALDO
     End Sub
 
     Private Sub rbtnNameRText_EnabledChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtnNameRText.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         ' Unchecking the name item disables both radios. This cascades to disable and clear
         ' tbNameRText.
         If rbtnNameRText.Enabled = False Then tbNameRText.Enabled = False

@@ -836,6 +836,7 @@ Public Class FrmTunerUVED_VAL
     End Sub
 
     Private Sub tbNameRText_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbNameRText.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         ' The fallback name text is kept only while its box is enabled. Turning off the free-text
         ' option or unchecking the name item loses what was typed.
         If tbNameRText.Enabled = False Then tbNameRText.Text = ""
@@ -853,6 +854,7 @@ Public Class FrmTunerUVED_VAL
     End Sub
 
     Private Sub rbtnNameRText_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbtnNameRText.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         ' Disabling the radio also disables the text box, and through tbNameRText_EnabledChanged
         ' that clears its text.
         If rbtnNameRText.Enabled = False Then tbNameRText.Enabled = False

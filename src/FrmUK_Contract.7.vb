@@ -61,6 +61,7 @@ Partial Public Class FrmUK_Contract
 	''' Disabling cmb7_2 wipes its text, so unchecking chk7_1 never leaves an old value behind.
 	''' </summary>
 	Private Sub cmb7_2_EnabledChanged(sender As System.Object, e As System.EventArgs) Handles cmb7_2.EnabledChanged
+		If EnabledChangedByForm() Then Exit Sub
 		If Not cmb7_2.Enabled Then
 			cmb7_2.Text = ""
 		End If

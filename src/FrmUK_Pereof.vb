@@ -399,6 +399,7 @@ Public Class FrmUK_Pereof
     ''' A disabled checkbox is kept unchecked, so a hidden true value is never saved.
     ''' </summary>
     Private Sub cbD_SIGN_EQ_D_BEGIN_EnabledChanged(sender As Object, e As EventArgs) Handles cbD_SIGN_EQ_D_BEGIN.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If Not cbD_SIGN_EQ_D_BEGIN.Enabled Then
             cbD_SIGN_EQ_D_BEGIN.Checked = False
         End If

@@ -317,6 +317,7 @@ Public Class FrmWARN_173_19_1
     End Sub
 
     Private Sub mskDays_S_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles mskDays_S.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If Not mskDays_S.Enabled Then
             mskDays_S.Text = ""
         End If
@@ -341,6 +342,7 @@ Public Class FrmWARN_173_19_1
     End Sub
 
     Private Sub mskDays_PO_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles mskDays_PO.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If Not mskDays_PO.Enabled Then
             mskDays_PO.Text = ""
         End If
@@ -386,6 +388,7 @@ Public Class FrmWARN_173_19_1
     End Sub
 
     Private Sub mskDAYS_BEFORE_D_OZHID_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles mskDAYS_BEFORE_D_OZHID.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If Not mskDAYS_BEFORE_D_OZHID.Enabled Then
             mskDAYS_BEFORE_D_OZHID.Text = ""
         Else
@@ -703,6 +706,7 @@ Public Class FrmWARN_173_19_1
     End Sub
 
     Private Sub chkPR_END_SAN_PERIOD_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkPR_END_SAN_PERIOD.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If Not chkPR_END_SAN_PERIOD.Enabled Then
             chkPR_END_SAN_PERIOD.Checked = False
         End If

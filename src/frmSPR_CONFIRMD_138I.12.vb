@@ -533,6 +533,7 @@ Partial Public Class FrmSPR_CONFIRMD_138I
     Private Sub tbSUMP_OZHID_EnabledChanged(ByVal sender As Object, _
                                    ByVal e As System.EventArgs) _
                                    Handles tbSUMP_OZHID.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         ' A disabled field never keeps a sum. Clearing the text also raises TextChanged, so the
         ' filter runs on the empty value.
         If tbSUMP_OZHID.Enabled = False Then
@@ -576,6 +577,7 @@ Partial Public Class FrmSPR_CONFIRMD_138I
     Private Sub tbSUMK_OZHID_EnabledChanged(ByVal sender As Object, _
                               ByVal e As System.EventArgs) _
                               Handles tbSUMK_OZHID.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         ' Same rule as tbSUMP_OZHID: disabling always empties the field.
         If tbSUMK_OZHID.Enabled = False Then
             tbSUMK_OZHID.Text = ""

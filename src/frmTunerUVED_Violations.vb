@@ -788,6 +788,7 @@ Public Class FrmTunerUVED_VIOLATIONS
     ''' choice ends up saved as an empty NAMER_TEXT.
     ''' </summary>
     Private Sub tbNameRText_EnabledChanged(sender As Object, e As EventArgs) Handles tbNameRText.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If tbNameRText.Enabled = False Then
             tbNameRText.Text = ""
         End If
@@ -809,6 +810,7 @@ Public Class FrmTunerUVED_VIOLATIONS
     ''' custom text even while its option is still selected.
     ''' </summary>
     Private Sub rbtnNameRText_EnabledChanged(sender As Object, e As EventArgs) Handles rbtnNameRText.EnabledChanged
+        If EnabledChangedByForm() Then Exit Sub
         If rbtnNameRText.Enabled = False Then
             tbNameRText.Enabled = False
         End If
