@@ -169,4 +169,37 @@ Public Class Mono_EnabledTests
         End Try
     End Sub
 
+    ' 12.24 File name of the saldo letters: the client's short name given as text survives «Не указан текст для
+    ' элемента - "Произвольный текст 1"» (the choice's radio button no longer disables and clears its text box) and
+    ' is saved.
+    <Fact>
+    Public Sub LetterFileNameTuner_KeepsTheNameTextAfterTheMessage()
+        Dim main = MainWindow()
+        Dim kept = ""
+        Using answers = New ModalAnswers().Answer(Of FrmTunerUVED_SALDO)(
+            Sub(f)
+                For Each item In {"Краткое наименование Клиента Банка", "Произвольный текст 1"}
+                    f.ChkListBox1.SelectedIndex = f.ChkListBox1.Items.IndexOf(item)
+                    f.ChkListBox1.SetItemChecked(f.ChkListBox1.SelectedIndex, True)
+                Next
+                f.rbtnNameRText.Checked = True
+                f.tbNameRText.Text = "КЛИЕНТ"
+                f.tbINN.Text = "БЕЗ ИНН"
+                f.tbFreeText1.Text = ""
+                f.btnSave.PerformClick()
+                kept = f.tbNameRText.Enabled & "|" & f.tbNameRText.Text
+                f.tbFreeText1.Text = "САЛЬДО_"
+                f.btnSave.PerformClick()
+            End Sub)
+            Try
+                Run(main, "MnuTunerLetter_Saldo_Click")
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.True(answers.Texts.Count = 2 AndAlso answers.Texts(0).Contains("Произвольный текст 1") AndAlso answers.Texts(1).Contains("сохранена"), String.Join(" | ", answers.Texts))
+        End Using
+        Assert.Equal("True|КЛИЕНТ", kept)
+        Assert.Equal("КЛИЕНТ", GetPrivateIni(gAppName, "UVED_SALDO_NAMER_TEXT", gBCCASSETFileName))
+    End Sub
+
 End Class
