@@ -14,13 +14,13 @@ Partial Public Class FrmMainNew
                     'МЕНЮ ПОМОЩЬ
                     Return
                 Case Keys.F5
-                    btnRefresh.PerformClick()
+                    If btnRefresh.Enabled Then toolActions_ItemClicked(toolActions, New ToolStripItemClickedEventArgs(btnRefresh))
                 Case Keys.O Or Keys.Control
                     'Открыть
-                    btnView.PerformClick()
+                    If btnView.Enabled Then toolActions_ItemClicked(toolActions, New ToolStripItemClickedEventArgs(btnView))
                 Case Keys.P Or Keys.Control
                     'печать
-                    btnPrint.PerformClick()
+                    If btnPrint.Enabled Then toolActions_ItemClicked(toolActions, New ToolStripItemClickedEventArgs(btnPrint))
                 Case Keys.Escape
                     ' Escape closes the active child window and does nothing when none is open.
                     Dim f = GetMDIForm(GetActiveMDIFormType(False))
@@ -55,19 +55,19 @@ Partial Public Class FrmMainNew
 
                     '+++++++++++++ ДОБАВИТЬ ++++++++++++++++++++++++++++++
                 Case Keys.Add, Keys.Insert, Keys.Shift Or Keys.Oemplus
-                    btnAdd.PerformClick()
+                    If btnAdd.Enabled Then toolActions_ItemClicked(toolActions, New ToolStripItemClickedEventArgs(btnAdd))
 
                     '+++++++++++++ ИЗМЕНИТЬ +++++++++++++++++++++++++++++++
                 Case Keys.Oemplus
-                    btnEdit.PerformClick()
+                    If btnEdit.Enabled Then toolActions_ItemClicked(toolActions, New ToolStripItemClickedEventArgs(btnEdit))
 
                     '++++++++++++++ УДАЛИТЬ +++++++++++++++++++++++++++++++
                 Case Keys.OemMinus
-                    btnDelete.PerformClick()
+                    If btnDelete.Enabled Then toolActions_ItemClicked(toolActions, New ToolStripItemClickedEventArgs(btnDelete))
 
                     '++++++++++++++ УДАЛИТЬ +++++++++++++++++++++++++++++++
                 Case Keys.Delete, Keys.Subtract
-                    btnDelete.PerformClick()
+                    If btnDelete.Enabled Then toolActions_ItemClicked(toolActions, New ToolStripItemClickedEventArgs(btnDelete))
 
             End Select
         End If

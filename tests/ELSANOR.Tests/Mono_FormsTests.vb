@@ -1,0 +1,84 @@
+' Jobs that broke on Mono's Windows Forms (shared/notes/verification.md §2.2-2.4, 2.6), driven through the
+' program's own windows: shortcut keys of the main window, a list refreshed from its modal card, tab pages,
+' empty journals.
+Imports System.Reflection
+Imports BCCAS.Data
+
+<Collection("Database")>
+Public Class Mono_FormsTests
+    Private ReadOnly db As DatabaseFixture
+
+    Public Sub New(db As DatabaseFixture)
+        Me.db = db
+    End Sub
+
+    ''' <summary>A key pressed in the main window (KeyPreview hands it to the window's KeyDown).</summary>
+    Private Shared Sub Press(main As FrmMainNew, key As Keys)
+        Try
+            GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main, {New KeyEventArgs(key)})
+        Catch ex As TargetInvocationException
+            Throw ex.InnerException
+        End Try
+    End Sub
+
+    ' 4.6 F5 «Обновить информацию»: a client written meanwhile appears in the clients list.
+    <Fact>
+    Public Sub F5_RefreshesTheRegisters()
+        Dim main = MainWindow()
+        Try
+            ShowMain(main)
+            Run(main, "mnuResidents_Click")
+            Dim register = DirectCast(main.GetMDIForm(MDI.MDIForm.Residents), FrmMDI_RESIDENTS)
+            Dim later = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «После F5»", "@NAMER_FOR_LIST", "ООО «После F5»")
+            Press(main, Keys.F5)
+            Assert.Contains(register.GridResidents.Rows.Cast(Of DataGridViewRow), Function(r) CInt(r.Cells("RESIDENT_ID").Value) = later)
+        Finally
+            CloseMainWindow()
+        End Try
+    End Sub
+
+    ' Insert (add) and «=» (edit) open the officer's card, Delete asks before deleting; Ctrl+O shows the contract's
+    ' report, Ctrl+P prints it (no printer here: the print job's own error comes out).
+    <Fact>
+    Public Sub ShortcutKeys_RunTheToolbarActions()
+        Dim officer = Insert(db.ConnectionString(), "UPOLNOMB_INSERT", "@UPOLNOMB_ID", "@FIO", "Клавиши Тест", "@DOL", "Кассир")
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Клавиши»", "@NAMER_FOR_LIST", "ООО «Клавиши»", "@TYPE", "U")
+        Dim contract = Insert(db.ConnectionString(), "DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", client, "@DOG_NPP", 1, "@LAST_DOG_NPP", 1, "@IS_CONTRACT", 1,
+                              "@VID_KONTR", "1", "@N_KONTR", "К-F", "@D_KONTR", New Date(2024, 1, 10), "@KVALK", "840", "@SUMK", 1000D)
+        Dim cards As New List(Of String)
+        Dim main = MainWindow()
+        Try
+            ShowMain(main)
+            Run(main, "mnuUpolnomB_Click")
+            Dim officers = DirectCast(main.GetMDIForm(MDI.MDIForm.UpolnomB), FrmMDI_UPOLNOM_B)
+            officers.GridUpolnomB.SetCurrentRow(New PrimaryKey From {{"UPOLNOMB_ID", officer}})
+            MDI.SelectDocument(MDI.MDIForm.UpolnomB)
+            Using answers = New ModalAnswers().Answer(Of FrmEDIT_UPOLNOM_B)(Sub(f) cards.Add(f.Text))
+                Press(main, Keys.Insert)
+                Press(main, Keys.Oemplus)
+                Press(main, Keys.Delete)
+                Assert.Equal(2, cards.Count)
+                Assert.Contains(answers.Texts, Function(t) t.Contains("удалить информацию уполномоченного лица"))
+            End Using
+
+            Run(main, "mnuResidents_Click")
+            FrmMDI_RESIDENTS.RefreshResidents(RowSelect.Down, client)
+            MDI.SelectDocument(MDI.MDIForm.Residents)
+            Run(main, "mnuDogovor_Click")
+            Dim contracts = DirectCast(main.GetMDIForm(MDI.MDIForm.Dogovor), FrmMDI_DOGOVOR)
+            contracts.Table.SetCurrentRow(New PrimaryKey From {{"DOG_ID", contract}})
+            MDI.SelectDocument(MDI.MDIForm.Dogovor)
+            Using answers As New ModalAnswers()
+                Press(main, Keys.Control Or Keys.O)
+                Assert.Contains(Application.OpenForms.OfType(Of FrmReportViewer), Function(f) f.Text = "Основная информация по Контракту")
+                Assert.IsType(Of Drawing.Printing.InvalidPrinterException)(Record.Exception(Sub() Press(main, Keys.Control Or Keys.P)))
+            End Using
+        Finally
+            For Each f In Application.OpenForms.OfType(Of FrmReportViewer).ToList()
+                f.Dispose()
+            Next
+            CloseMainWindow()
+        End Try
+    End Sub
+
+End Class
