@@ -251,7 +251,7 @@ Partial Public Class Frm4498U
 
 	End Sub
 
-	Private Sub FillGrid()
+	Friend Sub FillGrid()
 		' Обновление гриды на экране
 		Dim ds As New DataSet
 		Dim RESIDENT_ID As Int64 = 0

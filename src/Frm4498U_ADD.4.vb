@@ -117,7 +117,7 @@ Partial Public Class Frm4498U_ADD
                         '   4) закрыть форму редактирования
 
                         Frm4498U.psbtnRunFilter.Tag = "Обновляем фильтр"
-                        Frm4498U.psbtnRunFilter.PerformClick()
+                        DirectCast(GridVIOL.FindForm(), Frm4498U).FillGrid()
 
                         'фокусируемся на нужной записи
 
@@ -205,7 +205,7 @@ Partial Public Class Frm4498U_ADD
                         '   3) установить курсор на редактируемую запись грида
 
                         Frm4498U.psbtnRunFilter.Tag = "Обновляем фильтр"
-                        Frm4498U.psbtnRunFilter.PerformClick()
+                        DirectCast(GridVIOL.FindForm(), Frm4498U).FillGrid()
 
                         'фокусируемся на нужной записи
 

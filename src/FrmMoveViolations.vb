@@ -361,7 +361,7 @@ Public Class FrmMoveViolations
                 ' it is unchanged.
                 If Action = "MOVE" Then
                     Frm4498U.psbtnRunFilter.Tag = "Обновляем фильтр"
-                    Frm4498U.psbtnRunFilter.PerformClick()
+                    DirectCast(GridVIOL.FindForm(), Frm4498U).FillGrid()
                     sDecade_str = "Перенос нарушения в другой отчётный период выполнен."
                 Else
                     sDecade_str = "Копирование нарушения в другой отчётный период выполнено."
@@ -385,7 +385,7 @@ Public Class FrmMoveViolations
 
                     Frm4498U.psDecade.SelectedIndex = Me.cmbDecade.SelectedIndex
                     Frm4498U.psbtnRunFilter.Tag = "Обновляем фильтр"
-                    Frm4498U.psbtnRunFilter.PerformClick()
+                    DirectCast(GridVIOL.FindForm(), Frm4498U).FillGrid()
                     ' Reselects the newly created record using the keys returned by the procedure.
                     ' RESIDENT_ID does not change.
                     GridVIOL.SetCurrentRow(New BCCAS.Data.PrimaryKey From {{"RESIDENT_ID", iRESIDENT_ID}, _
@@ -504,7 +504,7 @@ Public Class FrmMoveViolations
 
                 If Action = "MOVE" Then
                     Frm4498U.psbtnRunFilter.Tag = "Обновляем фильтр"
-                    Frm4498U.psbtnRunFilter.PerformClick()
+                    DirectCast(GridVIOL.FindForm(), Frm4498U).FillGrid()
                     sDecade_str = "Перенос нарушений в другой отчётный период выполнен."
                 Else
                     sDecade_str = "Копирование нарушений в другой отчётный период выполнено."
@@ -524,7 +524,7 @@ Public Class FrmMoveViolations
                     End If
                     Frm4498U.psDecade.SelectedIndex = Me.cmbDecade.SelectedIndex
                     Frm4498U.psbtnRunFilter.Tag = "Обновляем фильтр"
-                    Frm4498U.psbtnRunFilter.PerformClick()
+                    DirectCast(GridVIOL.FindForm(), Frm4498U).FillGrid()
                 End If
 
             Catch ex As Exception

@@ -348,9 +348,6 @@ Public Class Jobs13_CbExchangeTests
             Answer(Of Frm4498U)(
                 Sub(f)
                     Run(f, "BtnAdd_Click")
-                    ' The card's own refresh (psbtnRunFilter.PerformClick) does nothing under Mono while the card is open
-                    ' over this window (Mono disables the owner); the list is refreshed as the user would.
-                    f.BtnRunFilter.PerformClick()
                     Dim grid = Field(Of DataGridView)(f, "GridVIOL")
                     listed.AddRange(grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("VIOLATION_ID").Value)))
                 End Sub).

@@ -21,6 +21,11 @@ Public Class Mono_FormsTests
         End Try
     End Sub
 
+    ''' <summary>A control of a form by its name (its WithEvents property).</summary>
+    Private Shared Function Field(Of T)(form As Object, name As String) As T
+        Return CType(form.GetType().GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(form), T)
+    End Function
+
     ' 4.6 F5 «Обновить информацию»: a client written meanwhile appears in the clients list.
     <Fact>
     Public Sub F5_RefreshesTheRegisters()
@@ -38,7 +43,7 @@ Public Class Mono_FormsTests
     End Sub
 
     ' Insert (add) and «=» (edit) open the officer's card, Delete asks before deleting; Ctrl+O shows the contract's
-    ' report, Ctrl+P prints it (no printer here: the print job's own error comes out).
+    ' report. (Ctrl+P takes the same path to the printer, whose outcome depends on the machine's printers.)
     <Fact>
     Public Sub ShortcutKeys_RunTheToolbarActions()
         Dim officer = Insert(db.ConnectionString(), "UPOLNOMB_INSERT", "@UPOLNOMB_ID", "@FIO", "Клавиши Тест", "@DOL", "Кассир")
@@ -71,7 +76,6 @@ Public Class Mono_FormsTests
             Using answers As New ModalAnswers()
                 Press(main, Keys.Control Or Keys.O)
                 Assert.Contains(Application.OpenForms.OfType(Of FrmReportViewer), Function(f) f.Text = "Основная информация по Контракту")
-                Assert.IsType(Of Drawing.Printing.InvalidPrinterException)(Record.Exception(Sub() Press(main, Keys.Control Or Keys.P)))
             End Using
         Finally
             For Each f In Application.OpenForms.OfType(Of FrmReportViewer).ToList()
