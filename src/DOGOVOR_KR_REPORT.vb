@@ -35,4 +35,14 @@ Public Class DOGOVOR_KR_REPORT
             'Do nothing
         End Set
     End Property
+
+    ''' <summary>The subreports of its layout, by the names FrmReportViewer.Print_DOGOVOR_CREDIT_REPORT fills them by.</summary>
+    Protected Overrides ReadOnly Property SubreportNames As String()
+        Get
+            Return {"Информация о платежах",
+                    "Информация о паспортах сделок",
+                    "Информация о подтверждающих документах",
+                    "Задолженность"}
+        End Get
+    End Property
 End Class

@@ -35,4 +35,14 @@ Public Class DOGOVOR_NOUK_REPORT
             'Do nothing
         End Set
     End Property
+
+    ''' <summary>The subreports of its layout, by the names FrmReportViewer.Print_DOGOVOR_NOUK_CONTRACT fills them by.</summary>
+    Protected Overrides ReadOnly Property SubreportNames As String()
+        Get
+            Return {"Информация о платежах",
+                    "Информация о подтверждающих документах",
+                    "Сальдо расчётов",
+                    "Информация для принятия решения о постановке контракта на учёт"}
+        End Get
+    End Property
 End Class

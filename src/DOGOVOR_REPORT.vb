@@ -35,4 +35,14 @@ Public Class DOGOVOR_REPORT
             'Do nothing
         End Set
     End Property
+
+    ''' <summary>The subreports of its layout, by the names FrmReportViewer.Print_DOGOVOR_CONTRACT_REPORT fills them by.</summary>
+    Protected Overrides ReadOnly Property SubreportNames As String()
+        Get
+            Return {"Информация о паспортах сделок",
+                    "Информация о платежах",
+                    "Информация о подтверждающих документах",
+                    "Сальдо расчётов"}
+        End Get
+    End Property
 End Class

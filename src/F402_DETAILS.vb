@@ -43,4 +43,11 @@ Public Class F402_DETAILS
             Return Me.ReportDefinition.Sections(0)
         End Get
     End Property
+
+    ''' <summary>The subreports of its layout, by the names FrmReportViewer.Print_F402_DETAILS fills them by.</summary>
+    Protected Overrides ReadOnly Property SubreportNames As String()
+        Get
+            Return {"Раздел 2"}
+        End Get
+    End Property
 End Class

@@ -211,4 +211,30 @@ Public Class F665_3_DETAILS_1
             Return Me.ReportDefinition.Sections(21)
         End Get
     End Property
+
+    ''' <summary>The subreports of its layout, by the names FrmReportViewer.Print_F665_3_DETAILS_1 fills them by.</summary>
+    Protected Overrides ReadOnly Property SubreportNames As String()
+        Get
+            Return {"1010",
+                    "1020",
+                    "1021",
+                    "1030",
+                    "1040",
+                    "1050",
+                    "1060",
+                    "1071",
+                    "1072",
+                    "1073",
+                    "1081",
+                    "1082",
+                    "1083",
+                    "1090",
+                    "1100",
+                    "1110",
+                    "1120",
+                    "1130",
+                    "1131",
+                    "1132"}
+        End Get
+    End Property
 End Class

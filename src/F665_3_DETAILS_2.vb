@@ -171,4 +171,26 @@ Public Class F665_3_DETAILS_2
             Return Me.ReportDefinition.Sections(16)
         End Get
     End Property
+
+    ''' <summary>The subreports of its layout, by the names FrmReportViewer.Print_F665_3_DETAILS_2 fills them by.</summary>
+    Protected Overrides ReadOnly Property SubreportNames As String()
+        Get
+            Return {"2010",
+                    "2020",
+                    "2021",
+                    "2030",
+                    "2040",
+                    "2050",
+                    "2060",
+                    "2071",
+                    "2072",
+                    "2073",
+                    "2080",
+                    "2090",
+                    "2100",
+                    "2110",
+                    "2111",
+                    "2112"}
+        End Get
+    End Property
 End Class

@@ -51,4 +51,12 @@ Public Class F665_3_DETAILS_3
             Return Me.ReportDefinition.Sections(1)
         End Get
     End Property
+
+    ''' <summary>The subreports of its layout, by the names FrmReportViewer.Print_F665_3_DETAILS_3 fills them by.</summary>
+    Protected Overrides ReadOnly Property SubreportNames As String()
+        Get
+            Return {"3100",
+                    "3200"}
+        End Get
+    End Property
 End Class

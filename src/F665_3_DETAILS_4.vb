@@ -99,4 +99,18 @@ Public Class F665_3_DETAILS_4
             Return Me.ReportDefinition.Sections(7)
         End Get
     End Property
+
+    ''' <summary>The subreports of its layout, by the names FrmReportViewer.Print_F665_3_DETAILS_4 fills them by.</summary>
+    Protected Overrides ReadOnly Property SubreportNames As String()
+        Get
+            Return {"4010",
+                    "4020",
+                    "4030",
+                    "4040",
+                    "4050",
+                    "4060",
+                    "4061",
+                    "4070"}
+        End Get
+    End Property
 End Class

@@ -35,4 +35,17 @@ Public Class MOTCH664_010124
             'Do nothing
         End Set
     End Property
+
+    ''' <summary>The subreports of its layout, by the names FrmReportViewer.Print_MOTCH664 fills them by.</summary>
+    Protected Overrides ReadOnly Property SubreportNames As String()
+        Get
+            Return {"Раздел I (продолжение)",
+                    "Раздел II",
+                    "Раздел III",
+                    "Раздел III (продолжение)",
+                    "Раздел IV",
+                    "Раздел V",
+                    "Раздел VI"}
+        End Get
+    End Property
 End Class

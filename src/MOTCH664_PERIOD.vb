@@ -35,4 +35,11 @@ Public Class MOTCH664_PERIOD
             'Do nothing
         End Set
     End Property
+
+    ''' <summary>The subreports of its layout, by the names FrmReportViewer.Print_MOTCH664_282022 fills them by.</summary>
+    Protected Overrides ReadOnly Property SubreportNames As String()
+        Get
+            Return {"Раздел I (продолжение)"}
+        End Get
+    End Property
 End Class

@@ -35,4 +35,15 @@ Public Class MOTCH_181I
             'Do nothing
         End Set
     End Property
+
+    ''' <summary>The subreports of its layout, by the names FrmReportViewer.Print_MOTCH665_181I fills them by.</summary>
+    Protected Overrides ReadOnly Property SubreportNames As String()
+        Get
+            Return {"Раздел 1 (продолжение)",
+                    "Раздел 2",
+                    "Раздел 2 (продолжение)",
+                    "Подраздел 3.1.",
+                    "Подраздел 3.2."}
+        End Get
+    End Property
 End Class

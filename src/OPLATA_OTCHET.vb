@@ -35,4 +35,11 @@ Public Class OPLATA_OTCHET
             'Do nothing
         End Set
     End Property
+
+    ''' <summary>The subreports of its layout, by the names FrmReportViewer.Print_OPLATA_OTCHET fills them by.</summary>
+    Protected Overrides ReadOnly Property SubreportNames As String()
+        Get
+            Return {"Итоги по списку платежей"}
+        End Get
+    End Property
 End Class

@@ -43,4 +43,13 @@ Public Class PS_Contract_138I_3438U
             Return Me.ReportDefinition.Sections(0)
         End Get
     End Property
+
+    ''' <summary>The subreports of its layout, by the names FrmReportViewer.Print_PS_CONTRACT_138I_3438U fills them by.</summary>
+    Protected Overrides ReadOnly Property SubreportNames As String()
+        Get
+            Return {"2. Реквизиты нерезидента (нерезидентов)",
+                    "4. Сведения об оформлении, переводе и закрытии паспорта сделки",
+                    "5. Сведения о переоформлении паспорта сделки"}
+        End Get
+    End Property
 End Class

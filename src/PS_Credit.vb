@@ -83,4 +83,14 @@ Public Class PS_Credit
             Return Me.ReportDefinition.Sections(5)
         End Get
     End Property
+
+    ''' <summary>The subreports of its layout, by the names FrmReportViewer.Print_UK_CREDIT fills them by.</summary>
+    Protected Overrides ReadOnly Property SubreportNames As String()
+        Get
+            Return {"Раздел 4.",
+                    "Раздел 6.3.",
+                    "Раздел 6.4.",
+                    "Раздел 6.8."}
+        End Get
+    End Property
 End Class

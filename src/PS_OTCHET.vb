@@ -35,4 +35,11 @@ Public Class PS_OTCHET
             'Do nothing
         End Set
     End Property
+
+    ''' <summary>The subreports of its layout, by the names FrmReportViewer.Print_UK_OTCHET fills them by.</summary>
+    Protected Overrides ReadOnly Property SubreportNames As String()
+        Get
+            Return {"Итоги"}
+        End Get
+    End Property
 End Class

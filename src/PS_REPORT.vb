@@ -35,4 +35,22 @@ Public Class PS_REPORT
             'Do nothing
         End Set
     End Property
+
+    ''' <summary>The subreports of its layout, by the names FrmReportViewer.Print_UK_REPORT_CONTRACT fills them by.</summary>
+    Protected Overrides ReadOnly Property SubreportNames As String()
+        Get
+            Return {"Все нерезиденты",
+                    "Зачисления",
+                    "Информация о зачислениях",
+                    "Списания",
+                    "Информация о списаниях",
+                    "ПД, увеличивающие обязательства резидента и уменьшающие обязательства нерезидента",
+                    "Информация о ПД, увеличивающим обязательства резидента и уменьшающим обязательства нерезидента",
+                    "ПД, увеличивающие обязательства нерезидента и уменьшающие обязательства резидента",
+                    "Информация о ПД, увеличивающим обязательства нерезидента и уменьшающим обязательства резидента",
+                    "Сальдо расчетов",
+                    "IV_I",
+                    "IV_II"}
+        End Get
+    End Property
 End Class

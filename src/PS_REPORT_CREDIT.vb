@@ -35,4 +35,20 @@ Public Class PS_REPORT_CREDIT
             'Do nothing
         End Set
     End Property
+
+    ''' <summary>The subreports of its layout, by the names FrmReportViewer.Print_UK_REPORT_CREDIT fills them by.</summary>
+    Protected Overrides ReadOnly Property SubreportNames As String()
+        Get
+            Return {"Все нерезиденты",
+                    "SUM_IZM_VALK_PLUS",
+                    "SUM_IZM_VALK_MINUS",
+                    "SUM_PLUS",
+                    "SUM_MINUS",
+                    "SUM_IZM_MINUS",
+                    "SUM_IZM_PLUS",
+                    "V_I",
+                    "V_II",
+                    "PS_ZADOL"}
+        End Get
+    End Property
 End Class

@@ -43,4 +43,11 @@ Public Class SPR_CONFIRM
             Return Me.ReportDefinition.Sections(0)
         End Get
     End Property
+
+    ''' <summary>The subreports of its layout, by the names FrmReportViewer.Print_SPR_CONFIRM fills them by.</summary>
+    Protected Overrides ReadOnly Property SubreportNames As String()
+        Get
+            Return {"Подписи"}
+        End Get
+    End Property
 End Class

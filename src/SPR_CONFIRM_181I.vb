@@ -43,4 +43,12 @@ Public Class SPR_CONFIRM_181I
             Return Me.ReportDefinition.Sections(0)
         End Get
     End Property
+
+    ''' <summary>The subreports of its layout, by the names FrmReportViewer.Print_SPR_CONFIRM_181I fills them by.</summary>
+    Protected Overrides ReadOnly Property SubreportNames As String()
+        Get
+            Return {"Подписи",
+                    "Примечание"}
+        End Get
+    End Property
 End Class

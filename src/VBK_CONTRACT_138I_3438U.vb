@@ -43,4 +43,20 @@ Public Class VBK_CONTRACT_138I_3438U
             Return Me.ReportDefinition.Sections(0)
         End Get
     End Property
+
+    ''' <summary>The subreports of its layout, by the names FrmReportViewer.Print_VBK_CONTRAKT_138I_3438U fills them by.</summary>
+    Protected Overrides ReadOnly Property SubreportNames As String()
+        Get
+            Return {"2. Реквизиты нерезидента (нерезидентов)",
+                    "4. Сведения об оформлении, o переводе и закрытии паспорта сделки",
+                    "5. Сведения о переоформлении паспорта сделки",
+                    "7.1. Сведения о разрешении",
+                    "Раздел II.",
+                    "Раздел III.I",
+                    "Раздел III.II",
+                    "Раздел IV.I.",
+                    "Раздел IV.II.",
+                    "Раздел V."}
+        End Get
+    End Property
 End Class

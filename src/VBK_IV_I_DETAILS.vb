@@ -35,4 +35,14 @@ Public Class VBK_IV_I_DETAILS
             'Do nothing
         End Set
     End Property
+
+    ''' <summary>The subreports of its layout, by the names FrmReportViewer.Print_VBK_IV_I_DETAILS fills them by.</summary>
+    Protected Overrides ReadOnly Property SubreportNames As String()
+        Get
+            Return {"Информация из расчётной таблицы",
+                    "Информация о заполнении графы 5 ""Ожидаемая сумма поступлений""",
+                    "Информация о заполнении графы 6 ""Зачислено в счёт ожидаемой суммы поступлений""",
+                    "Информация о заполнении графы 7 ""Сумма обязательств по контракту, исполненных иным способом"""}
+        End Get
+    End Property
 End Class

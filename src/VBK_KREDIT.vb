@@ -43,4 +43,17 @@ Public Class VBK_KREDIT
             Return Me.ReportDefinition.Sections(0)
         End Get
     End Property
+
+    ''' <summary>The subreports of its layout, by the names FrmReportViewer.Print_VBK_KREDIT fills them by.</summary>
+    Protected Overrides ReadOnly Property SubreportNames As String()
+        Get
+            Return {"Раздел 3.",
+                    "Раздел 4.",
+                    "Раздел 6.",
+                    "Раздел II.",
+                    "Раздел III.",
+                    "Раздел III. Всего",
+                    "Раздел IV."}
+        End Get
+    End Property
 End Class

@@ -35,4 +35,14 @@ Public Class WARN_173_19_1_2_DELAILS
             'Do nothing
         End Set
     End Property
+
+    ''' <summary>The subreports of its layout, by the names FrmReportViewer.Print_WARN_IV_II_DETAILS fills them by.</summary>
+    Protected Overrides ReadOnly Property SubreportNames As String()
+        Get
+            Return {"Информация о заполнении графы 4 ""Ожидаемая сумма погашения авансового платежа""",
+                    "Информация о заполнении графы 5 ""Получено в счёт погашения авансового платежа""",
+                    "Информация о заполнении графы 6 ""Возврат излишне полученных сумм""",
+                    "Информация о заполнении графы 7 ""Сумма обязательств по контракту, исполненных иным способом"""}
+        End Get
+    End Property
 End Class

@@ -35,4 +35,13 @@ Public Class WARN_173_19_1_3_PROC_DELAILS
             'Do nothing
         End Set
     End Property
+
+    ''' <summary>The subreports of its layout, by the names FrmReportViewer.Print_WARN_V_II_DETAILS fills them by.</summary>
+    Protected Overrides ReadOnly Property SubreportNames As String()
+        Get
+            Return {"Информация о заполнении графы 4 ""Ожидаемая сумма погашения процентных платежей""",
+                    "Информация о заполнении графы 5 ""Зачислено в счёт ожидаемой суммы погашения процентных платежей""",
+                    "Информация о заполнении графы 6 ""Сумма обязательств, исполненных иным способом"""}
+        End Get
+    End Property
 End Class

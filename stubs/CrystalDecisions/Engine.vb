@@ -2,7 +2,8 @@
 ' and nothing is laid out: a report keeps what the program hands it (data, parameter values, formula
 ' texts, subreports, print options, selection formula) and shows, prints or exports that content
 ' plainly (ReportOutput.vb). Sections, parameter fields and report objects that the missing layout
-' would define are made when the program first asks for them.
+' would define are made when the program first asks for them; the subreports a typed report class
+' names (ReportClass.SubreportNames) stand in its Subreports from the start.
 Imports CrystalDecisions.Shared
 
 Namespace CrystalDecisions.CrystalReports.Engine
@@ -146,7 +147,20 @@ Namespace CrystalDecisions.CrystalReports.Engine
                     If field IsNot Nothing AndAlso field.Name.Length = 0 Then field.Name = p.Name.Substring("Parameter_".Length)
                 End If
             Next
+            For Each subreport As String In SubreportNames
+                OpenSubreport(subreport)
+            Next
         End Sub
+
+        ''' <summary>
+        ''' The subreports its layout holds, by name (the missing .rpt would give them): a typed class whose
+        ''' callers look its subreports up in Subreports names them here, and they stand there from the start.
+        ''' </summary>
+        Protected Overridable ReadOnly Property SubreportNames As String()
+            Get
+                Return New String() {}
+            End Get
+        End Property
 
         Public Overridable Property ResourceName As String = ""
         Public Overridable Property NewGenerator As Boolean

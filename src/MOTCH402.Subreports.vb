@@ -1,0 +1,9 @@
+' The subreports of the layout MOTCH402.rpt, which is not in the sources (the class is in MOTCH402.Designer.vb).
+Partial Public Class MOTCH402
+    ''' <summary>The subreports of its layout, by the names FrmReportViewer.Print_MOTCH402 fills them by.</summary>
+    Protected Overrides ReadOnly Property SubreportNames As String()
+        Get
+            Return {"Раздел 2"}
+        End Get
+    End Property
+End Class
