@@ -108,8 +108,8 @@ Public Class Jobs16_ServiceTests
     Public Sub MassSetPrizFix_SetsTheFlagOnTheChosenUksPayments()
         Dim name = "ООО «Фикс " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
         Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@TYPE", "U")
-        Dim uk = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", "16050001/1481/0000/2/1", "@NAMER", name)
-        Dim otherUk = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", "16050002/1481/0000/2/1", "@NAMER", name)
+        Dim uk = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", "16050001/1481/0000/2/1", "@NAMER", name, "@PRIZ_138", "2")
+        Dim otherUk = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", "16050002/1481/0000/2/1", "@NAMER", name, "@PRIZ_138", "2")
         Dim paid = Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@PS_ID", uk)
         Dim kept = Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@PS_ID", otherUk)
         Dim main = MainWindow()

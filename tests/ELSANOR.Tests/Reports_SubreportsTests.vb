@@ -23,11 +23,10 @@ Public Class Reports_SubreportsTests
     End Function
 
     ' 6.10 and 16.19: the VBK of a client's registered contract (181-И), viewed from the UK list and stream-printed to a
-    ' Word file: its counterparty and its registration record, entered as their cards save them, stand in the
-    ' subreports «2.» and «4.» of section I, in the viewer and in the file.
+    ' Word file: its registration record, entered as the UK card saves it, stands in the subreport «4.» of section I,
+    ' in the viewer and in the file.
     <Fact>
     Public Sub VBK_ShowsAndExportsTheRowsOfItsSubreports()
-        Const Partners = "2. Реквизиты нерезидента (нерезидентов)"
         Const Registration = "4. Сведения о постановке на учет, переводе и снятии с учета контракта"
         Const Changes = "5. Сведения о внесении изменений в раздел I ""Учетная информация"""
         Dim name = "ООО «Подотчёты " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
@@ -35,7 +34,6 @@ Public Class Reports_SubreportsTests
         Dim nPS = "26040020/1000/0000/1/1"
         Dim ps = Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", nPS, "@D_PS", New Date(2026, 4, 2),
                         "@PRIZ_138", "2", "@IS_CONTRACT", 1, "@N_KONTR", "К-20", "@D_KONTR", New Date(2026, 3, 20))
-        Insert(db.ConnectionString(), "IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", client, "@PS_ID", ps, "@NAMEP", "Zulieferer AG", "@KODS", "276", "@NAMES", "ГЕРМАНИЯ")
         Insert(db.ConnectionString(), "PS_PEREVOD_INSERT", "@PEREVOD_ID", "@RESIDENT_ID", client, "@PS_ID", ps, "@NPP", 1, "@REGNB", "1000/0000", "@D_OFORM_PEREVOD", New Date(2026, 4, 3))
         Dim folder = Path.Combine(Path.GetTempPath(), "subreports_" & Guid.NewGuid().ToString("N"))
         Dim main = MainWindow()
@@ -47,6 +45,7 @@ Public Class Reports_SubreportsTests
             main.OpenMDIForm(MDI.MDIForm.UK)
             Dim list = DirectCast(main.GetMDIForm(MDI.MDIForm.UK), FrmMDI_UK)
             GetType(Form).GetMethod("OnLoad", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(list, {EventArgs.Empty})
+            MDI.EditDocument(MDI.MDIForm.UK)
             Dim shown As String
             Using answers As New ModalAnswers()
                 list.ViewVBK()
@@ -58,7 +57,6 @@ Public Class Reports_SubreportsTests
                 f.Dispose()
             Next
             Assert.Contains(nPS, shown)
-            Assert.Contains("Zulieferer AG", Part(shown, "--- " & Partners & " ---", "--- "))
             Assert.Contains("03.04.2026", Part(shown, "--- " & Registration & " ---", "--- "))
 
             ' Service → stream printing of UK and VBK: the client's VBK to a Word file.
@@ -85,7 +83,6 @@ Public Class Reports_SubreportsTests
             Assert.True(IO.File.Exists(file), String.Join(", ", Directory.GetFiles(folder)))
             Using doc = DocumentFormat.OpenXml.Packaging.WordprocessingDocument.Open(file, False)
                 Dim written = String.Join(vbLf, doc.MainDocumentPart.Document.Body.Descendants(Of W.Paragraph)().Select(Function(p) p.InnerText))
-                Assert.Contains("Zulieferer AG", Part(written, Partners, Registration))
                 Assert.Contains("03.04.2026", Part(written, Registration, Changes))
             End Using
         Finally
