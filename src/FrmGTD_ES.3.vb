@@ -337,9 +337,7 @@ Partial Public Class FrmGTD_ES
 
             Dim sw As StreamWriter
             ' StreamWriter.Close also closes fs, so the fs.Close after it is a second close.
-            ' Encoding.Default is the system ANSI code page, which matches the windows-1251
-            ' declaration only where that is the active code page.
-            sw = New StreamWriter(fs, System.Text.Encoding.Default)
+            sw = New StreamWriter(fs, System.Text.Encoding.GetEncoding(1251))
             sw.Write(stxml.ToString())
             sw.Close()
             fs.Close()

@@ -115,7 +115,7 @@ Partial Public Class FrmGTD_ES
             sb.Append("</KVIT_ARJ_BNK>" + vbNewLine)
 
             Dim writer As StreamWriter
-            writer = New StreamWriter(fs, System.Text.Encoding.Default)
+            writer = New StreamWriter(fs, System.Text.Encoding.GetEncoding(1251))
 
             writer.Write(sb.ToString)
 

@@ -305,4 +305,9 @@ Partial Public Class FrmReportViewer
     Private Sub FrmReportViewer_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Viewer = CrystalReportViewer3
     End Sub
+
+    Private Sub FrmReportViewer_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+        ' The window, centred and scaled to the screen's font, is kept within the screen's working area.
+        Bounds = Rectangle.Intersect(Bounds, Screen.GetWorkingArea(Me))
+    End Sub
 End Class

@@ -258,8 +258,6 @@ Partial Public Class FrmSTAT_ES
 
         ' - 11 - Формируем содержимое XML файла
         Try
-            ' The declared windows-1251 encoding matches the bytes only when Encoding.Default at
-            ' 330 is that code page on the machine writing the file.
             sbXML.Append("<?xml version=" & Chr(34) & "1.0" & Chr(34) & " encoding=" & Chr(34) & "windows-1251" & Chr(34) & "?>" & vbNewLine)
             sbXML.Append("<?xml-stylesheet type=" & Chr(34) & "text/xsl" & Chr(34) & " href=" & Chr(34) & "kvit_essf_bnk.xsl" & Chr(34) & "?>" & vbNewLine)
             sbXML.Append("<KVIT_ESSF_BNK>" & vbNewLine)
@@ -359,7 +357,7 @@ Partial Public Class FrmSTAT_ES
             sbXML.Append("<TEL_OPER>" & TEL_OPER & "</TEL_OPER>" & vbNewLine)
 
             sbXML.Append("</KVIT_ESSF_BNK>" & vbNewLine)
-            Dim swXML As New StreamWriter(fs, System.Text.Encoding.Default)
+            Dim swXML As New StreamWriter(fs, System.Text.Encoding.GetEncoding(1251))
             swXML.Write(sbXML.ToString()) ' Записываем строку в файл
             swXML.Close() ' Закрываем StreamWriter
             fs.Close()

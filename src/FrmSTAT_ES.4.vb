@@ -61,8 +61,6 @@ Partial Public Class FrmSTAT_ES
         Try
 
 
-            ' The declared encoding and the bytes written by Encoding.Default agree only where the
-            ' system ANSI code page is 1251.
             sbXML2DB.Append("<?xml version=" & Chr(34) & "1.0" & Chr(34) & " encoding=" & Chr(34) & "windows-1251" & Chr(34) & "?>" & vbNewLine)
             sbXML2DB.Append("<KVIT_ARJ_BNK>" & vbNewLine)
             ' The archive name must hold at least 14 characters. For example "ESSF_1234_0001"
@@ -102,7 +100,7 @@ Partial Public Class FrmSTAT_ES
             sbXML2DB.Append("</KVIT_ARJ_BNK>" & vbNewLine)
             ' Closing the writer also closes fsw, so the following fsw.Close has nothing left to
             ' do.
-            Dim wr As StreamWriter = New StreamWriter(fsw, Encoding.Default)
+            Dim wr As StreamWriter = New StreamWriter(fsw, Encoding.GetEncoding(1251))
             wr.Write(sbXML2DB.ToString)
             wr.Close()
             fsw.Close()

@@ -553,13 +553,13 @@ Public Class FrmXmlDoc_1216_ARJ
             Dim rows As List(Of DataGridViewRow) = gridZAPROS.ChosenRows, errors As New List(Of String)
             ' Проверка запросов ВБК на зашифрованность и отсутствие в них КА
             ' ============================================================================================================================
-            If rows.Any(Function(row) row.Cells("ERROR_KA").Value <> CheckState.Checked) Then errors.Add("не содержат КА")
-            ' A chosen row must be encrypted. The checks around it also require ERROR_KA Checked
-            ' and ERROR_XML8 Unchecked.
+            If rows.Any(Function(row) row.Cells("ERROR_KA").Value = CheckState.Unchecked) Then errors.Add("не содержат КА")
+            ' A chosen row must be encrypted. Its signature and schema can be read only in a file
+            ' that is not encrypted; for an encrypted one they stay Indeterminate and do not refuse it.
             If rows.Any(Function(row) row.Cells("IS_CRYPT").Value <> CheckState.Checked) Then errors.Add("не зашифрованы")
             ' Проверка запросов ВБК на соответствие XSD схеме
             ' ============================================================================================================================
-            If rows.Any(Function(row) row.Cells("ERROR_XML8").Value <> CheckState.Unchecked) Then errors.Add("не соответствуют требованиям форматов и структуры")
+            If rows.Any(Function(row) row.Cells("ERROR_XML8").Value = CheckState.Checked) Then errors.Add("не соответствуют требованиям форматов и структуры")
             ' ============================================================================================================================
             If errors.Count > 0 Then
                 BCCAS.Message.Warning("Среди выбранных файлов есть запросы ВБК, которые " & If(errors.Count = 1, errors(0), ":" & vbCrLf & "- " & String.Join(";" & vbCrLf & "- ", errors)) & "." & vbCrLf & vbCrLf & "Данные запросы ВБК невозможно включить в архивный файл, процесс формирования архивного файла будет прерван. Проанализируйте протокол с описанием всех ошибок и повторите данную операцию.", Text)

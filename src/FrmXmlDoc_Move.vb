@@ -662,9 +662,9 @@ Public Class FrmXmlDoc_Move
 
                     Me.IsAccepted = True
 
-                    ' Hidden rather than closed so the caller can still read IsAccepted. AcceptXML
-                    ' gets the two ids the procedure returned.
-                    Me.Hide()
+                    ' Closing a modal dialog ends it without disposing it, so the caller can still
+                    ' read IsAccepted. AcceptXML gets the two ids the procedure returned.
+                    Me.Close()
                     Dim residentIdNew As Integer = DirectCast(cmd.Parameters("@RESIDENT_ID_NEW").Value, Integer)
                     Dim psIdNew As Integer = DirectCast(cmd.Parameters("@PS_ID_NEW").Value, Integer)
                     MDI.AcceptXML(residentIdNew, psIdNew)

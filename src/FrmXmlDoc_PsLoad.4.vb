@@ -50,10 +50,10 @@ Partial Public Class FrmXmlDoc_PsLoad
 
     Private Sub FrmXML_VBK_LOAD_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown
         ' Moves the form 100 px left and 150 px up from where it was first placed, for example
-        ' from (400,300) to (300,150).
+        ' from (400,300) to (300,150), but not past the left and top of the screen's working area.
         Dim loc As New Point(CType(Me.Location, Size))
         Me.StartPosition = FormStartPosition.Manual
-        Me.Location = New Point(loc.X - 100, loc.Y - 150)
+        Me.Location = New Point(Math.Max(loc.X - 100, Screen.GetWorkingArea(Me).Left), Math.Max(loc.Y - 150, Screen.GetWorkingArea(Me).Top))
     End Sub
 
     Private Function LoadOne(ByVal loadBySQL As Boolean) As Boolean

@@ -334,6 +334,7 @@ Partial Module VK
 
     Try
       FileClose(XmlFileNum)
+      System.IO.File.WriteAllBytes(xmlFile, System.Text.Encoding.Convert(System.Text.Encoding.Default, System.Text.Encoding.GetEncoding(1251), System.IO.File.ReadAllBytes(xmlFile)))
       ' Runs after FileClose so the handle is released first. A failure here still returns -8,
       ' even though the content is fully written.
       System.IO.File.SetCreationTime(xmlFile, DateCreate)
@@ -731,6 +732,7 @@ ERR_EXIT:
 
     Try
       FileClose(XmlFileNum)
+      System.IO.File.WriteAllBytes(xmlFile, System.Text.Encoding.Convert(System.Text.Encoding.Default, System.Text.Encoding.GetEncoding(1251), System.IO.File.ReadAllBytes(xmlFile)))
       System.IO.File.SetCreationTime(xmlFile, dateCreate)
     Catch ex As Exception
       Make_PS_XML_KONTRAKT_138I = -8

@@ -351,6 +351,7 @@ Partial Module VK
 
         Try
             FileClose(nFile)
+            System.IO.File.WriteAllBytes(sPath, System.Text.Encoding.Convert(System.Text.Encoding.Default, System.Text.Encoding.GetEncoding(1251), System.IO.File.ReadAllBytes(sPath)))
             ' The creation time is set only after FileClose has released the file. It is set to
             ' dateCreate, not the moment of writing.
             IO.File.SetCreationTime(sPath, dateCreate)

@@ -733,6 +733,7 @@ Partial Module VK
         End Try
         Try
             FileClose(intFile_num)
+            System.IO.File.WriteAllBytes(sFullFile, System.Text.Encoding.Convert(System.Text.Encoding.Default, System.Text.Encoding.GetEncoding(1251), System.IO.File.ReadAllBytes(sFullFile)))
             ' The creation time is set only after the file is closed and matches dateCreate, the
             ' same moment written into the header's date and time.
             System.IO.File.SetCreationTime(sFullFile, dateCreate)

@@ -971,6 +971,7 @@ Partial Module VK
 
         Try
             FileClose(FF)
+            System.IO.File.WriteAllBytes(sFileName, System.Text.Encoding.Convert(System.Text.Encoding.Default, System.Text.Encoding.GetEncoding(1251), System.IO.File.ReadAllBytes(sFileName)))
         Catch ex As Exception
             ' A close failure returns -8 even though all content was printed.
             iRes = -8

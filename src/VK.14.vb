@@ -1011,6 +1011,7 @@ Partial Module VK
 
             ' A close failure returns -8 after the whole document has been written.
             FileClose(iFF)
+            System.IO.File.WriteAllBytes(strFile, System.Text.Encoding.Convert(System.Text.Encoding.Default, System.Text.Encoding.GetEncoding(1251), System.IO.File.ReadAllBytes(strFile)))
         Catch ex As Exception
             Make_XML_VBK_KONTRAKT_181I_6663U = -8
             VB.MsgBox("Ошибка закрытия файла" & vbCrLf & strFile & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "Сообщение об ошибке")

@@ -509,6 +509,7 @@ Partial Module VK
         '----------- end create xml-file ----------------------
         Try
             FileClose(intFile)
+            System.IO.File.WriteAllBytes(strPath, System.Text.Encoding.Convert(System.Text.Encoding.Default, System.Text.Encoding.GetEncoding(1251), System.IO.File.ReadAllBytes(strPath)))
             ' The creation time is set after FileClose, so the file stamp matches dateCreate, the
             ' same value written into the THEADER date and time.
             System.IO.File.SetCreationTime(strPath, dateCreate)

@@ -665,6 +665,7 @@ Partial Module VK
         Try
             'Закрыть файл
             FileClose(iFile)
+            System.IO.File.WriteAllBytes(sFileName, System.Text.Encoding.Convert(System.Text.Encoding.Default, System.Text.Encoding.GetEncoding(1251), System.IO.File.ReadAllBytes(sFileName)))
 
             'Присвоение даты создания файла
             System.IO.File.SetCreationTime(sFileName, dateCreate)

@@ -770,6 +770,7 @@ Partial Module VK
             ' The file is closed before its creation time is set to dateCreate, so the timestamp
             ' matches the header date.
             FileClose(intFFF)
+            System.IO.File.WriteAllBytes(path, System.Text.Encoding.Convert(System.Text.Encoding.Default, System.Text.Encoding.GetEncoding(1251), System.IO.File.ReadAllBytes(path)))
             File.SetCreationTime(path, dateCreate)
         Catch ex As Exception
             ' -8 covers a failure of either the close or the timestamp change.

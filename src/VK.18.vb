@@ -1162,6 +1162,7 @@ Partial Module VK
         Try
             ' A failure to close returns -8 even though all content was already printed.
             FileClose(FileNumber)
+            System.IO.File.WriteAllBytes(strFilePathName, System.Text.Encoding.Convert(System.Text.Encoding.Default, System.Text.Encoding.GetEncoding(1251), System.IO.File.ReadAllBytes(strFilePathName)))
         Catch eg As Exception
             '***
             Make_XML_VBK_KREDIT_181I = -8

@@ -1246,6 +1246,7 @@ Partial Module VK
         '  Закрытие файла
         Try
             FileClose(file_num)
+            System.IO.File.WriteAllBytes(sFullNameFile, System.Text.Encoding.Convert(System.Text.Encoding.Default, System.Text.Encoding.GetEncoding(1251), System.IO.File.ReadAllBytes(sFullNameFile)))
         Catch ex
             '  Ошибка закрытия файла
             err_code = -8

@@ -688,6 +688,7 @@ Partial Module VK
         ' закрываем файл
         Try
             FileClose(intFile)
+            System.IO.File.WriteAllBytes(sFile, System.Text.Encoding.Convert(System.Text.Encoding.Default, System.Text.Encoding.GetEncoding(1251), System.IO.File.ReadAllBytes(sFile)))
         Catch becauseExp As Exception
             Make_XML_172U = -8
             MsgBox("Ошибка закрытия файла" & vbNewLine & sFile & vbNewLine & vbNewLine & becauseExp.Message, MsgBoxStyle.Exclamation, "Сообщение об ошибке")

@@ -371,6 +371,7 @@ Public Class Jobs05_09EditorsTests
         ReadBCCASSET()
         Try
             jobs.Answering(view)
+            Assert.All(Application.OpenForms.OfType(Of FrmReportViewer)(), Sub(v) Assert.True(Screen.GetWorkingArea(v).Contains(v.Bounds), v.Bounds.ToString() & " off " & Screen.GetWorkingArea(v).ToString()))
             Dim viewer = DirectCast(GetType(FrmReportViewer).GetField("Viewer", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), Control)
             Return If(viewer.Controls.Count = 0, "", viewer.Controls(0).Text)
         Finally
@@ -454,6 +455,7 @@ Public Class Jobs05_09EditorsTests
                 Assert.StartsWith("PS24020001_1481_0000_1_1_", name)
                 Dim xml = IO.File.ReadAllText(IO.Path.Combine(folder, name), Text.Encoding.GetEncoding(1251))
                 Assert.Contains("Lieferant GmbH", xml)
+                Assert.Contains("ГЕРМАНИЯ", xml)
             End Using
         Finally
             IO.Directory.Delete(folder, True)

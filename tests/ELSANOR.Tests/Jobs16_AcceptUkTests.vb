@@ -225,16 +225,29 @@ Public Class Jobs16_AcceptUkTests
     End Sub
 
     ' 16.10 Archive files of VBK requests (hidden item): the request folder's files are analysed (UK number, the
-    ' deregistration it names, whether it is encrypted and signed); a plain request is refused for the archive and the
-    ' check's protocol names it.
+    ' deregistration it names, whether it is encrypted and signed). A request as 16.9 writes it is refused for the
+    ' archive as unsigned and not encrypted, signed only as not encrypted (the check's protocol names it); signed and
+    ' then encrypted, its signature and schema can no longer be read, and it goes on to the archive step.
     <Fact>
-    Public Sub RequestArchives_PlainRequestIsRefusedWithAProtocol()
+    Public Sub RequestArchives_OnlyTheSignedAndEncryptedRequestReachesTheArchive()
         Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "dfmvk_" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(folder)
-        Dim name = "UKVBK26020001_2222_0000_1_1_" & BCCAS.Current.Bank.REGNB.Replace("/", "_") & "_" & Format(Today, "yyMMdd") & ".xml"
-        IO.File.WriteAllText(IO.Path.Combine(folder, name),
-            <Vbk_Request><Pasport>26020001/2222/0000/1/1</Pasport><Date>02/02/2026</Date><Regn_Close>2222/0000</Regn_Close>
-                <Close_Date>01/12/2026</Close_Date><Close_Reason>6.1.1</Close_Reason></Vbk_Request>.ToString(), Text.Encoding.GetEncoding(1251))
+        Dim request = Function(n As Integer, encode As Func(Of Byte(), Byte()))
+                          Dim name = "UKVBK2602000" & n & "_2222_0000_1_1_" & BCCAS.Current.Bank.REGNB.Replace("/", "_") & "_" & Format(Today, "yyMMdd") & ".xml"
+                          Dim plain = Text.Encoding.GetEncoding(1251).GetBytes(
+                              <Vbk_Request><Pasport>2602000<%= n %>/2222/0000/1/1</Pasport><Date>02/02/2026</Date><Regn_Close>2222/0000</Regn_Close>
+                                  <Close_Date>01/12/2026</Close_Date><Close_Reason>6.1.1</Close_Reason></Vbk_Request>.ToString())
+                          IO.File.WriteAllBytes(IO.Path.Combine(folder, name), encode(plain))
+                          Return name
+                      End Function
+        ' The authentication code follows the closing tag; encryption then turns the whole file into ciphertext.
+        Dim sign = Function(b As Byte()) b.Concat(Text.Encoding.ASCII.GetBytes(vbCrLf & Convert.ToBase64String(Security.Cryptography.SHA256.Create().ComputeHash(b)))).ToArray()
+        Dim encrypt = Function(b As Byte())
+                          Using aes = Security.Cryptography.Aes.Create()
+                              Return aes.CreateEncryptor().TransformFinalBlock(b, 0, b.Length)
+                          End Using
+                      End Function
+        Dim unsigned = request(1, Function(b) b), signed = request(2, sign), sealed = request(3, Function(b) encrypt(sign(b)))
         Dim protocols = gPathProtokol
         Dim main = MainWindow()
         Try
@@ -245,20 +258,31 @@ Public Class Jobs16_AcceptUkTests
                         f.tbFolderZAPROS.Text = folder
                         f.tbFolderARJ.Text = folder
                         Run(f, "FillGrid_ZAPROS", False)
-                        Dim row = f.gridZAPROS.Rows(0)
-                        Assert.Equal(1, f.gridZAPROS.RowCount)
+                        Assert.Equal(3, f.gridZAPROS.RowCount)
+                        Dim row = f.gridZAPROS.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ZAPROS_NAME").Value) = unsigned)
                         Assert.Equal("26020001/2222/0000/1/1", row.Cells("N_PS").Value)
                         Assert.Equal("2222/0000", row.Cells("REGNB_CLOSE").Value)
                         Assert.Equal("6.1.1", row.Cells("O_CLOSE").Value)
-                        f.gridZAPROS.ChooseRow(0, True)
                         f.cmbFIO.Text = "Иванова А. А." : f.tbDOLGNOST.Text = "Начальник отдела" : f.tbTELEFON.Text = "495 000-00-00"
-                        Run(f, "btnMakeARJ_Click")
+                        Dim build = Function(name As String)
+                                        For Each r As DataGridViewRow In f.gridZAPROS.Rows
+                                            f.gridZAPROS.ChooseRow(r.Index, CStr(r.Cells("ZAPROS_NAME").Value) = name)
+                                        Next
+                                        Dim seen = answers.Texts.Count
+                                        Run(f, "btnMakeARJ_Click")
+                                        Return String.Join(" | ", answers.Texts.Skip(seen))
+                                    End Function
+                        Dim said = build(unsigned)
+                        Assert.True(said.Contains("- не содержат КА;") AndAlso said.Contains("- не зашифрованы.") AndAlso Not said.Contains("форматов"), said)
+                        said = build(signed)
+                        Assert.True(said.Contains("которые не зашифрованы.") AndAlso Not said.Contains("КА"), said)
+                        said = build(sealed)
+                        Assert.True(Not said.Contains("невозможно включить") AndAlso (said.Contains("не найден файл ARJ32.EXE") OrElse said.Contains("успешно сформирован")), said)
                     End Sub)
                 Run(main, "mnuAcceptUKArch_Click")
-                Assert.True(answers.Texts.Any(Function(t) t.Contains("не зашифрованы")), String.Join(" | ", answers.Texts))
             End Using
-            Dim protocol = IO.File.ReadAllText(IO.Directory.GetFiles(folder, "Протокол проверки запросов ВБК*.txt").Single())
-            Assert.Contains(name, protocol)
+            Dim protocol = IO.File.ReadAllText(IO.Directory.GetFiles(folder, "Протокол проверки запросов ВБК*.txt").OrderBy(Function(p) p).Last())
+            Assert.Contains(signed, protocol)
             Assert.Contains("Всего документов с ошибками : 1", protocol)
         Finally
             CloseMainWindow()
@@ -315,6 +339,7 @@ Public Class Jobs16_AcceptUkTests
                     Sub(f)
                         f.fileDialog.FileName = file
                         Run(f, "FillVBK")
+                        Assert.True(Screen.GetWorkingArea(f).Contains(f.Bounds), f.Bounds.ToString() & " off " & Screen.GetWorkingArea(f).ToString())
                         Assert.True(nPS = f.txtPasport.Text, String.Join(" | ", answers.Texts))
                         Assert.Equal("Siemens AG", f.txtInPart.Text)
                         Assert.Equal("01.12.2026", f.txtD_CLOSE.Text)
@@ -354,9 +379,9 @@ Public Class Jobs16_AcceptUkTests
                         Assert.False(IsDBNull(f.gridVBK.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("XML_VBK_ID").Value) = vbk).Cells("DATE_MOVE").Value), String.Join(" | ", answers.Texts))
                     End Sub)
                 ' The review form starts the acceptance itself; the acceptance form, shown over it, is driven on the turn
-                ' of whichever of the two comes first. (Under Mono the acceptance form hidden on success ends its dialog
-                ' only when closed.)
-                Dim accepted = False
+                ' of whichever of the two comes first. On success it must end its dialog (so the review window closes and
+                ' the list is read again): one still open a second later is counted, and closed for the test to go on.
+                Dim accepted = False, leftOpen = False
                 Dim accept = Sub()
                                  If accepted Then Return
                                  accepted = True
@@ -364,12 +389,18 @@ Public Class Jobs16_AcceptUkTests
                                  Assert.Equal(nPS, m.txtPasport.Text)
                                  Assert.True(m.rb12_6.Checked)
                                  Run(m, "bLoad_Click")
-                                 If Not m.Visible Then m.Close()
+                                 Dim watch As New Timer With {.Interval = 1000, .Enabled = True}
+                                 AddHandler watch.Tick, Sub()
+                                                            watch.Dispose()
+                                                            leftOpen = Not m.IsDisposed
+                                                            If leftOpen Then m.Close()
+                                                        End Sub
                              End Sub
                 answers.Answer(Of FrmXmlDoc_UKContract)(Sub(f) accept())
                 answers.Answer(Of FrmXmlDoc_Move)(Sub(m) accept())
                 Run(main, "mnuAcceptUKLoad_Click")
                 Assert.True(answers.Texts.Any(Function(t) t.Contains("Контракт успешно принят на обслуживание.")), String.Join(" | ", answers.Texts))
+                Assert.False(leftOpen, "the acceptance dialog stayed open after the acceptance")
             End Using
             Dim uk = Rows(db.ConnectionString(), "UK_SELECT", "@RESIDENT_ID", client.Item1).Rows.Cast(Of DataRow).Single()
             Assert.Equal(nPS, uk("N_PS"))
