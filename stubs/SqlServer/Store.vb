@@ -1291,16 +1291,19 @@ Public Class SqlStore
         Dim t As Table = Nothing, ps As Table = Nothing
         If Not tables.TryGetValue("GTD", t) Then t = New Table()
         Dim uk = If(tables.TryGetValue("PS", ps), ps.Rows.FirstOrDefault(Function(r) (TypeOf Cell(r, "BANK_ID") Is DBNull OrElse Normal(Cell(r, "BANK_ID")) = Normal(passed("BANK_ID"))) AndAlso
-                                                                   Normal(Cell(r, "N_PS")) = Normal(passed("N_PC"))), Nothing)
+                                                                   passed.ContainsKey("N_PC") AndAlso Normal(Cell(r, "N_PS")) = Normal(passed("N_PC"))), Nothing)
         passed("RESIDENT_ID") = If(uk Is Nothing, CObj(0), Cell(uk, "RESIDENT_ID"))
         passed("PS_ID") = If(uk Is Nothing, CObj(0), Cell(uk, "PS_ID"))
-        t.Rows.RemoveAll(Function(r) Normal(Cell(r, "BANK_ID")) = Normal(passed("BANK_ID")) AndAlso Normal(Cell(r, "GTD_ID")) = Normal(passed("GTD_ID")))
+        If passed.ContainsKey("GTD_ID") Then t.Rows.RemoveAll(Function(r) Normal(Cell(r, "BANK_ID")) = Normal(passed("BANK_ID")) AndAlso Normal(Cell(r, "GTD_ID")) = Normal(passed("GTD_ID")))
         AddRow("GTD", t, New Dictionary(Of String, Object)(passed, StringComparer.OrdinalIgnoreCase))
         Dim res As New CallResult()
         Dim rs As New ResultSet()
         rs.Columns.AddRange({"RC", "RESIDENT_ID", "PS_ID"})
         rs.Rows.Add(New Object() {0, passed("RESIDENT_ID"), passed("PS_ID")})
         res.Sets.Add(rs)
+        For Each a In args.Where(Function(x) x.IsOutput)
+            res.Outputs(a.Name) = If(passed.ContainsKey(a.Name), passed(a.Name), CObj(0))
+        Next
         Return res
     End Function
 
