@@ -84,6 +84,44 @@ Public Class Jobs10_ECopiesTests
         Assert.Equal(Text.Encoding.UTF8.GetBytes("договор поставки"), DirectCast(stored("PIC"), Byte()))
     End Sub
 
+    ' 10.2 «Изменить»: a copy stored in the database, added from the card, is opened again and its kind of document
+    ' changed; the stored file stays.
+    <Fact>
+    Public Sub Edit_KeepsTheStoredFile()
+        Dim mine = Client("ООО «Правка копии»")
+        Dim file = Path.Combine(Path.GetTempPath(), "копия_" & Guid.NewGuid().ToString("N") & ".txt")
+        IO.File.WriteAllText(file, "акт сверки")
+        Dim opened = 0
+        Dim main = MainWindow()
+        Try
+            Dim register = CopiesOf(main, mine)
+            Using answers = New ModalAnswers().Answer(Of FrmGRAFIC_FILESD_NEW)(
+                Sub(f)
+                    opened += 1
+                    If opened = 1 Then
+                        f.rbSaveFile.Checked = True
+                        f.tbPATH.Text = file
+                        f.cmbEXTENSION.Text = "TXT"
+                        f.cmbNAME_DOC.Text = "Договор"
+                    Else
+                        f.cmbNAME_DOC.Text = "Акт"
+                    End If
+                    f.buttonSave.PerformClick()
+                End Sub)
+                register.Add()
+                IO.File.Delete(file)
+                register.Edit()
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Изменения внесены в базу данных."))
+            End Using
+        Finally
+            CloseMainWindow()
+        End Try
+        Dim saved = Rows(db.ConnectionString(), "GRAFIC_FILES_SELECT_181I", "@RESIDENT_ID", mine).Rows.Cast(Of DataRow).Single()
+        Dim stored = Rows(db.ConnectionString(), "GRAFIC_FILES_SELECT_BY_ID", "@RESIDENT_ID", mine, "@FILES_ID", saved("FILES_ID")).Rows(0)
+        Assert.Equal("Акт", stored("NAME_DOC"))
+        Assert.Equal(Text.Encoding.UTF8.GetBytes("акт сверки"), DirectCast(stored("PIC"), Byte()))
+    End Sub
+
     ' 10.3 «Просмотр»: a copy stored in the database is written to the temporary folder and handed to the viewer.
     <Fact>
     Public Sub View_WritesTheStoredFileForTheViewer()
