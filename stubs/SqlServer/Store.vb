@@ -95,6 +95,8 @@ Public Class SqlStore
             If name.StartsWith("PS_UK_CONVERT_") Then Return ConvertAllTo181(name, args)
             ' A line of a text file loaded (RESIDENTS_LOAD_FROM_CSV, LOG_IN_OUT_LOAD_FROM_CSV) is a new row of its table.
             If name.EndsWith("_LOAD_FROM_CSV") Then name = name.Substring(0, name.Length - "_LOAD_FROM_CSV".Length) & "_INSERT"
+            ' THIRD_PARTY_LOCK closes or opens a third party for editing as the *_CLOSE_OPEN procedures do (@PR_CLOSE).
+            If name = "THIRD_PARTY_LOCK" Then name = "THIRD_PARTY_CLOSE_OPEN"
             If name = "RESIDENTS_MOVE" OrElse name = "PS_MOVE" OrElse name = "DOGOVOR_MOVE" Then Return MoveToClient(args)
             If name = "EXPORT_TO_SELNEZO" OrElse name.EndsWith("_CHECK_BEFORE_EXPORT_TO_SELNEZO") Then Return ExportToClient(name, args)
             If CallFunction(name, args, res) Then Return res

@@ -1,6 +1,6 @@
-' Jobs whose records the database stand-in answered short (notes/verification.md 1.5, 1.15, 1.27): a client group
-' its creator edits, a foreign account edited after it was added, a counterparty's bank from the SWIFT directory, the
-' 172-У check of a UK card. Entered through the program's own windows.
+' Jobs whose records the database stand-in answered short (notes/verification.md 1.5, 1.15, 1.27, 1.33): a client
+' group its creator edits, a foreign account edited after it was added, a counterparty's bank from the SWIFT
+' directory, the 172-У check of a UK card, a third party closed for editing. Entered through the program's own windows.
 Imports BCCAS.Data
 
 <Collection("Database")>
@@ -138,6 +138,38 @@ Public Class Db2_StandInTests
             Assert.Contains("ТРЕБОВАНИЯ СОБЛЮДЕНЫ.", results(0))
             Assert.Contains("ТРЕБОВАНИЯ НЕ СОБЛЮДЕНЫ.", results(1))
         End Using
+    End Sub
+
+    ' 4.2 «Закрыть/открыть для редактирования» in the register of third parties: the third party added from its card is
+    ' closed, then opened again.
+    <Fact>
+    Public Sub ThirdParties_AreClosedAndOpenedAgain()
+        Dim client = "ООО «Третье лицо " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
+        Dim resident = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", client, "@NAMER_FOR_LIST", client, "@TYPE", "U")
+        Dim states As New List(Of String)
+        Dim main = MainWindow()
+        Try
+            FrmMDI_RESIDENTS.RefreshResidents(RowSelect.Down, resident)
+            MDI.SelectDocument(MDI.MDIForm.Residents)
+            Using answers = New ModalAnswers().Answer(Of FrmEDIT_THIRD_PARTY)(
+                Sub(f)
+                    f.tbNAME.Text = "Payer Ltd"
+                    f.cmbKODS.SelectedIndex = f.cmbKODS.FindStringExact("156")
+                    f.btnSave.PerformClick()
+                End Sub)
+                Run(main, "mnuThirdParty_Click")
+                Dim register = DirectCast(main.GetMDIForm(MDI.MDIForm.ThirdParty), FrmMDI_THIRD_PARTY)
+                register.Add()
+                For Each attempt In {1, 2}
+                    register.Table.CurrentCell = register.Table.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("NAMET").Value) = "Payer Ltd").Cells("NAMET")
+                    register.Lock()
+                    states.Add(Assert.Single(Rows(db.ConnectionString(), "THIRD_PARTY_SELECT", "@RESIDENT_ID", resident).Rows)("PR_CLOSE").ToString())
+                Next
+            End Using
+        Finally
+            CloseMainWindow()
+        End Try
+        Assert.Equal({"*", ""}, states.ToArray())
     End Sub
 
 End Class
