@@ -15,7 +15,7 @@ Public Class DocumentJobs
     ''' <summary>A new client (with an account) made current in a new main window.</summary>
     Public Sub New(db As DatabaseFixture)
         Me.db = db
-        ResidentID = Insert("RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Документы»", "@NAMER_FOR_LIST", "ООО «Документы»")
+        ResidentID = Insert("RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Документы»")
         Insert("SCHET_INSERT", "@SCHET_ID", "@RESIDENT_ID", ResidentID, "@N_SCHET", "40702840000000000001")
         FFrmMain = New FrmMainNew()
         FFrmMain.FFrmDebug = New FrmDebug()

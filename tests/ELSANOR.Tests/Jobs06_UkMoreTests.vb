@@ -224,7 +224,7 @@ Public Class Jobs06_UkMoreTests
     End Sub
 
     ''' <summary>A combo of a card set to its item that starts with the text, as the user picks it.</summary>
-    Private Shared Sub Pick(frm As Form, name As String, text As String)
+    Friend Shared Sub Pick(frm As Form, name As String, text As String)
         Dim box = CType(Field(frm, name), ComboBox)
         box.SelectedIndex = box.FindString(text)
     End Sub
