@@ -110,6 +110,13 @@ Public Class SqlStore
             If name = "PS_ALL_PEREOF" Then Return ChangeUk(args)
             If name = "XML_VBK_MOVE_SELECT" Then Return VbkToMove(args)
             If name = "XML_VBK_CONTRACT_IMPORT" OrElse name = "XML_VBK_CREDIT_IMPORT" Then Return ImportVbk(args)
+            If name = "GTD_INSERT" Then Return GtdInsert(args)
+            If name = "U172_INFO_CHECK_COMPLIANCE" Then Return GasPaymentCheck(args)
+            If Text.RegularExpressions.Regex.IsMatch(name, "^F664_4_R\d_EXPORT") AndAlso procs.ContainsKey(name) AndAlso procs(name).Table = "" Then Return FiguresNotKept(procs(name))
+            Dim formed = FormedReport(name, args)
+            If formed IsNot Nothing Then Return formed
+            If name = "VK_INFORMER_UPDATE" OrElse name = "VK_INFORMER_GET_UPDATE_RESULTS" Then Return InformerAnalysis(name, args)
+            If name = "TUNER_PATH_SAVE" OrElse name = "TUNER_PATH_SAVE_ALL_BANKS" OrElse name = "TUNER_PATH_SELECT_BY_NAME" Then Return TunerPath(name, args)
             If name = "GRAFIC_FILES_LIST_CHANGE_TYPE_SAVE" OrElse name = "GRAFIC_FILES_CHANGE_TYPE_SAVE" Then Return ChangeTypeSave(name, args)
             Dim listed = Raspred(name, args)
             If listed IsNot Nothing Then Return listed
@@ -251,6 +258,7 @@ Public Class SqlStore
                     End If
             End Select
 
+            If name = "LOG_IN_OUT_SELECT" AndAlso res.Sets.Count > 0 Then CodeNames(res.Sets(0))
             ' An electronic copy's NAME_PATH_URL, as its lists show it: the path or URL, else the name of the file kept here.
             If tableName = "GRAFIC_FILES" AndAlso res.Sets.Count > 0 Then
                 Dim url = res.Sets(0).Columns.IndexOf("NAME_PATH_URL"), p = res.Sets(0).Columns.IndexOf("PATH"), n = res.Sets(0).Columns.IndexOf("NAME_FILE")
@@ -314,8 +322,8 @@ Public Class SqlStore
     Private Shared ReadOnly NoArgs As New Dictionary(Of String, Object)
 
     ''' <summary>A column the selecting procedures compute, not stored: the days left to D_END (KOL_DAY, 0 without
-    ''' one), the user's mark PR_SELECT (0, none made) or MARK (False, none ticked), the sum of a PD or payment distributed (SUMK_RASP, onto
-    ''' refunds SUMK_RASP_VOZV, both SUMK_RASP_ALL) and left (SUMK_OSTATOK), whether a contract is free for a new UK (PR_READY_SELECT) and its last addendum (PR_LAST); any other as Joined answers it.</summary>
+    ''' one), the user's mark PR_SELECT (1 for a UK marked for a report in TUNER_REPORTS) or MARK, SELECT_FLAG (False, none ticked), the sum of a PD or payment distributed (SUMK_RASP, onto
+    ''' refunds SUMK_RASP_VOZV, both SUMK_RASP_ALL) and left (SUMK_OSTATOK), whether a contract is free for a new UK (PR_READY_SELECT) and its last addendum (PR_LAST), a foreign account's last FNS query (ES_D_CREATE, FNS_REPLY_TYPE); any other as Joined answers it.</summary>
     Private Function Computed(column As String, r As Dictionary(Of String, Object)) As Object
         Select Case column.ToUpperInvariant()
             Case "SUMK_RASP", "SUMK_RASP_PD"
@@ -330,7 +338,9 @@ Public Class SqlStore
                 Dim d = Cell(r, "D_END")
                 Return If(TypeOf d Is Date, CInt((DirectCast(d, Date).Date - Today).TotalDays), 0)
             Case "PR_SELECT"
-                Return 0
+                ' A UK the user marked for a report (its PS_ID kept in TUNER_REPORTS), 0 for the others.
+                Dim marks As Table = Nothing
+                Return If(tables.TryGetValue("TUNER_REPORTS", marks) AndAlso Not TypeOf Cell(r, "PS_ID") Is DBNull AndAlso marks.Rows.Any(Function(x) Normal(Cell(x, "PS_ID")) = Normal(Cell(r, "PS_ID"))), 1, 0)
             Case "PR_READY_SELECT"
                 ' A contract is ready to be chosen for a new UK while no UK of its client names it.
                 Dim ps As Table = Nothing
@@ -339,8 +349,13 @@ Public Class SqlStore
                 ' The last addendum of a contract: no row of its DOG_ID with a higher DOG_NPP.
                 Dim dogovor As Table = Nothing
                 Return If(tables.TryGetValue("DOGOVOR", dogovor) AndAlso dogovor.Rows.Any(Function(x) Normal(Cell(x, "DOG_ID")) = Normal(Cell(r, "DOG_ID")) AndAlso Amount(Cell(x, "DOG_NPP")) > Amount(Cell(r, "DOG_NPP"))), 0, 1)
-            Case "MARK"
+            Case "MARK", "SELECT_FLAG"
                 Return False
+            Case "ES_D_CREATE", "FNS_REPLY_TYPE"
+                ' A foreign account's last query to the FNS (PR211 of its SCHET_ID): when it was made and the reply to it.
+                Dim queries As Table = Nothing
+                Dim last = If(tables.TryGetValue("PR211", queries) AndAlso r.ContainsKey("SCHET_ID"), queries.Rows.LastOrDefault(Function(x) Normal(Cell(x, "SCHET_ID")) = Normal(Cell(r, "SCHET_ID"))), Nothing)
+                Return If(last Is Nothing, DBNull.Value, Cell(last, column))
         End Select
         Return Joined(column, r)
     End Function
@@ -1137,6 +1152,156 @@ Public Class SqlStore
         Return res
     End Function
 
+    ''' <summary>The journal of incoming and outgoing documents lists its direction and format by name: a code kept in a
+    ''' column named in LOG_IN_OUT_CODES (COLUMN_NAME, KOD, NAME) is answered as its name.</summary>
+    Private Sub CodeNames(rs As ResultSet)
+        Dim codes As Table = Nothing
+        If Not tables.TryGetValue("LOG_IN_OUT_CODES", codes) Then Return
+        For Each row In rs.Rows
+            For Each c In codes.Rows.Where(Function(x) rs.Columns.Contains(TdsType.ToText(Cell(x, "COLUMN_NAME"))))
+                Dim i = rs.Columns.IndexOf(TdsType.ToText(Cell(c, "COLUMN_NAME")))
+                If Normal(row(i)) = Normal(Cell(c, "KOD")) Then row(i) = Cell(c, "NAME")
+            Next
+        Next
+    End Sub
+
+    ''' <summary>A report's figures the database computes and keeps (the monthly sections of 0409664, F664_4_R*_EXPORT*) are
+    ''' not kept here: each list of the answer has no rows, each set of totals (every column a sum: TOTAL_*, REST_*, SUM_*)
+    ''' one row of zeros, the sums of no rows.</summary>
+    Private Shared Function FiguresNotKept(info As ProcInfo) As CallResult
+        Dim res As New CallResult()
+        For Each cols In info.Sets
+            Dim rs As New ResultSet()
+            rs.Columns.AddRange(cols)
+            If cols.All(Function(c) c.StartsWith("TOTAL_") OrElse c.StartsWith("REST_") OrElse c.StartsWith("SUM_")) Then rs.Rows.Add(cols.Select(Function(c) CObj(0D)).ToArray())
+            res.Sets.Add(rs)
+        Next
+        Return res
+    End Function
+
+    ''' <summary>The reports 0409665 and 0409664 formed: their calculation (F665_3_CALC_R*, F664_4_CALC_R*,
+    ''' F664_4_FILL_ALL_R_PRINT) is kept as a record of the bank, year, month and decade (table REPORTS_FORMED) and answers
+    ''' as usual (Nothing here); F665_3_CHECK_REPORT and F664_4_CHECK_REPORT answer RC 10 for a period formed, else 0;
+    ''' F665_3_TO_KLIKO names the file of the bank and period as the form names its print file (its content is the
+    ''' database's own).</summary>
+    Private Function FormedReport(name As String, args As List(Of SqlArg)) As CallResult
+        Dim form = If(name.StartsWith("F665_3_"), "F665_3", If(name.StartsWith("F664_4_"), "F664_4", Nothing))
+        If form Is Nothing Then Return Nothing
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim value = Function(k As String) If(passed.ContainsKey(k), Normal(passed(k)), ChrW(0))
+        Dim done As Table = Nothing
+        If Not tables.TryGetValue("REPORTS_FORMED", done) Then done = New Table()
+        Dim rest = name.Substring(form.Length + 1)
+        If Text.RegularExpressions.Regex.IsMatch(rest, "^CALC_R\d+$") OrElse rest = "FILL_ALL_R_PRINT" Then
+            Dim record As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {{"FORM", form}}
+            For Each k In {"BANK_ID", "YEAR", "MONTH", "N_DEC"}
+                record(k) = If(passed.ContainsKey(k), passed(k), DBNull.Value)
+            Next
+            AddRow("REPORTS_FORMED", done, record)
+            Return Nothing
+        End If
+        If rest = "CHECK_REPORT" Then
+            Dim isFormed = done.Rows.Any(Function(r) CStr(r("FORM")) = form AndAlso {"BANK_ID", "YEAR", "MONTH"}.All(Function(k) Normal(Cell(r, k)) = value(k)) AndAlso
+                                             (value("N_DEC") = ChrW(0) OrElse TypeOf Cell(r, "N_DEC") Is DBNull OrElse Normal(Cell(r, "N_DEC")) = value("N_DEC")))
+            Dim res = StatusAnswer(If(isFormed, 10, 0))
+            res.Outputs("RC") = If(isFormed, 10, 0)
+            Return res
+        End If
+        If name = "F665_3_TO_KLIKO" Then
+            Dim res = StatusAnswer(0)
+            res.Outputs("FILENAME") = "F0409665_" & TdsType.ToText(BankRegNumber(passed("BANK_ID"))).Trim().Replace("/", "_") & "_" & TdsType.ToText(passed("YEAR")).Trim() & TdsType.ToText(passed("MONTH")).Trim() & ".txt"
+            res.Outputs("FILE_CONTENT") = DBNull.Value
+            Return res
+        End If
+        Return Nothing
+    End Function
+
+    ''' <summary>U172_INFO_CHECK_COMPLIANCE: the check of a UK's payments for gas (172-У): @INFO_RESULT 1 when the UK @PS_ID
+    ''' has payments credited to the client (DIRECTION 1) from @D_BEG on (all, when not given), else 0; @INFO_RESULT_DETAILS
+    ''' names the payments counted.</summary>
+    Private Function GasPaymentCheck(args As List(Of SqlArg)) As CallResult
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim payments As Table = Nothing
+        If Not tables.TryGetValue("OPLATA", payments) Then payments = New Table()
+        Dim since = If(passed.ContainsKey("D_BEG") AndAlso Not IsDBNull(passed("D_BEG")), CObj(TdsType.ToDate(passed("D_BEG")).Date), Nothing)
+        Dim counted = payments.Rows.Where(Function(r) Normal(Cell(r, "PS_ID")) = Normal(passed("PS_ID")) AndAlso Normal(Cell(r, "DIRECTION")) = "1" AndAlso
+                                              (since Is Nothing OrElse (TypeOf Cell(r, "D_REFER") Is Date AndAlso CDate(Cell(r, "D_REFER")).Date >= CDate(since)))).ToList()
+        Dim res = StatusAnswer(0)
+        res.Outputs("INFO_RESULT") = If(counted.Count > 0, 1, 0)
+        res.Outputs("INFO_RESULT_DETAILS") = "Зачислено платежей по УК: " & counted.Count &
+            String.Concat(counted.Select(Function(r) vbCrLf & TdsType.ToText(Cell(r, "N_REFER")).Trim() & " " & Amount(Cell(r, "SUMK")).ToString("0.00", CultureInfo.InvariantCulture) & " " & TdsType.ToText(Cell(r, "VALK")).Trim()))
+        Return res
+    End Function
+
+    ''' <summary>The currency-control informer's analysis: VK_INFORMER_UPDATE keeps a record of the run for @BANK_ID (table
+    ''' VK_INFORMER_RUNS: its start and finish; the messages it finds are the database's own); VK_INFORMER_GET_UPDATE_RESULTS
+    ''' returns the last run's length in seconds with its finish in @D_FINISH, -1 while the bank has none.</summary>
+    Private Function InformerAnalysis(name As String, args As List(Of SqlArg)) As CallResult
+        Dim bank = Normal(args.First(Function(a) a.Name.Equals("BANK_ID", StringComparison.OrdinalIgnoreCase)).Value)
+        Dim runs As Table = Nothing
+        If Not tables.TryGetValue("VK_INFORMER_RUNS", runs) Then runs = New Table()
+        If name = "VK_INFORMER_UPDATE" Then
+            Dim started = Now
+            AddRow("VK_INFORMER_RUNS", runs, New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {{"BANK_ID", CInt(bank)}, {"D_START", started}, {"D_FINISH", Now}})
+            Return StatusAnswer(0)
+        End If
+        Dim last = runs.Rows.LastOrDefault(Function(r) Normal(Cell(r, "BANK_ID")) = bank)
+        Dim res = StatusAnswer(0)
+        res.Status = If(last Is Nothing, -1, CInt((CDate(last("D_FINISH")) - CDate(last("D_START"))).TotalSeconds))
+        res.Outputs("D_FINISH") = If(last Is Nothing, DBNull.Value, last("D_FINISH"))
+        Return res
+    End Function
+
+    ''' <summary>GTD_INSERT: a DT received from the FTS, kept under its own @GTD_ID (a DT received again replaces it), with
+    ''' the client and UK of the bank whose UK number is @N_PC (0 and 0 when there is none), which it answers.</summary>
+    Private Function GtdInsert(args As List(Of SqlArg)) As CallResult
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#") AndAlso Not IsStatus(a.Name)).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim t As Table = Nothing, ps As Table = Nothing
+        If Not tables.TryGetValue("GTD", t) Then t = New Table()
+        Dim uk = If(tables.TryGetValue("PS", ps), ps.Rows.FirstOrDefault(Function(r) (TypeOf Cell(r, "BANK_ID") Is DBNull OrElse Normal(Cell(r, "BANK_ID")) = Normal(passed("BANK_ID"))) AndAlso
+                                                                   Normal(Cell(r, "N_PS")) = Normal(passed("N_PC"))), Nothing)
+        passed("RESIDENT_ID") = If(uk Is Nothing, CObj(0), Cell(uk, "RESIDENT_ID"))
+        passed("PS_ID") = If(uk Is Nothing, CObj(0), Cell(uk, "PS_ID"))
+        t.Rows.RemoveAll(Function(r) Normal(Cell(r, "BANK_ID")) = Normal(passed("BANK_ID")) AndAlso Normal(Cell(r, "GTD_ID")) = Normal(passed("GTD_ID")))
+        AddRow("GTD", t, New Dictionary(Of String, Object)(passed, StringComparer.OrdinalIgnoreCase))
+        Dim res As New CallResult()
+        Dim rs As New ResultSet()
+        rs.Columns.AddRange({"RC", "RESIDENT_ID", "PS_ID"})
+        rs.Rows.Add(New Object() {0, passed("RESIDENT_ID"), passed("PS_ID")})
+        res.Sets.Add(rs)
+        Return res
+    End Function
+
+    ''' <summary>The working folders (table TUNER_PATH: BANK_ID, NAME, PATH). TUNER_PATH_SAVE keeps @PATH under @BANK_ID
+    ''' and @NAME (BANK_ID 0: for every bank), TUNER_PATH_SAVE_ALL_BANKS under each bank; TUNER_PATH_SELECT_BY_NAME
+    ''' answers the bank's own row of the name, else the one kept for every bank.</summary>
+    Private Function TunerPath(name As String, args As List(Of SqlArg)) As CallResult
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim t As Table = Nothing, banks As Table = Nothing
+        If Not tables.TryGetValue("TUNER_PATH", t) Then t = New Table()
+        Dim rowOf = Function(bank As String) t.Rows.FirstOrDefault(Function(r) Normal(Cell(r, "BANK_ID")) = bank AndAlso Normal(Cell(r, "NAME")) = Normal(passed("NAME")))
+        If name = "TUNER_PATH_SELECT_BY_NAME" Then
+            Dim res As New CallResult()
+            Dim rs As New ResultSet()
+            rs.Columns.Add("PATH")
+            Dim found = If(rowOf(Normal(passed("BANK_ID"))), rowOf("0"))
+            If found IsNot Nothing Then rs.Rows.Add(New Object() {Cell(found, "PATH")})
+            res.Sets.Add(rs)
+            Return res
+        End If
+        Dim forBanks = If(name = "TUNER_PATH_SAVE", {Normal(passed("BANK_ID"))},
+                          If(tables.TryGetValue("BANKS", banks), banks.Rows.Select(Function(b) Normal(Cell(b, "BANK_ID"))).Distinct().ToArray(), {}))
+        For Each bank In forBanks
+            Dim row = rowOf(bank)
+            If row Is Nothing Then
+                AddRow("TUNER_PATH", t, New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {{"BANK_ID", CInt(bank)}, {"NAME", passed("NAME")}, {"PATH", passed("PATH")}})
+            Else
+                row("PATH") = passed("PATH") : Save()
+            End If
+        Next
+        Return StatusAnswer(0)
+    End Function
+
     ''' <summary>VIDOP_UPDATE_PR: the code @KOD of the operation codes gets @PR in its flag column named by @PR_NAME
     ''' (the list of codes a form offers, FrmTunerVIDOP).</summary>
     Private Function SetOperationCodeFlag(args As List(Of SqlArg)) As CallResult
@@ -1337,7 +1502,9 @@ Public Class SqlStore
             Case "OPLATA_LOGIC_CHECK_DOUBLE"
                 v = ""
                 type = New TdsType(TdsType.NVARCHAR, 8000)
-            Case "DEF_RASPRED_OPLATA", "DEF_RASPRED_OPLATA_VOZV", "DEF_RASPRED_PD", "XML_VBK_ZAPROS_DFMVK_DETAILS_GET_ZAPROS_STATUS"
+            Case "DEF_RASPRED_OPLATA", "DEF_RASPRED_OPLATA_VOZV", "DEF_RASPRED_PD"
+                v = DistributionKind(name, args)
+            Case "XML_VBK_ZAPROS_DFMVK_DETAILS_GET_ZAPROS_STATUS"
                 v = 0
             Case Else
                 Return False
@@ -1346,6 +1513,28 @@ Public Class SqlStore
         res.FunctionValue = v
         res.FunctionType = type
         Return True
+    End Function
+
+    ''' <summary>DEF_RASPRED_OPLATA, DEF_RASPRED_OPLATA_VOZV, DEF_RASPRED_PD: what a payment, refund or PD is distributed as:
+    ''' 1 export of goods, 2 export of works and services, 3 import of goods, 4 import of works and services, 0 none. A
+    ''' payment's is the group of its operation code @KODOP in the Bank of Russia's list (10 exported goods, 11 imported
+    ''' goods, 20 exported works and services, 21 imported ones); a PD's is its kind @KODD (01, 02 goods, 03 works and
+    ''' services) with its @DIRECTION, else its contract's kind @VID_KONTR (1 export, 2 import).</summary>
+    Private Shared Function DistributionKind(name As String, args As List(Of SqlArg)) As Integer
+        Dim value = Function(n As String)
+                        Dim a = args.FirstOrDefault(Function(x) x.Name.Equals(n, StringComparison.OrdinalIgnoreCase))
+                        Return If(a Is Nothing OrElse a.Value Is Nothing OrElse IsDBNull(a.Value), "", TdsType.ToText(a.Value).Trim())
+                    End Function
+        If name <> "DEF_RASPRED_PD" Then
+            Dim group = Left(value("KODOP"), 2)
+            Return Array.IndexOf({"10", "20", "11", "21"}, group) + 1
+        End If
+        Dim kind = Left(value("KODD"), 2)
+        Dim direction = If(value("DIRECTION") <> "", value("DIRECTION"), value("VID_KONTR"))
+        If direction <> "1" AndAlso direction <> "2" Then Return 0
+        Dim goods = kind = "01" OrElse kind = "02"
+        If Not goods AndAlso kind <> "03" Then Return 0
+        Return If(goods, 1, 2) + If(direction = "2", 2, 0)
     End Function
 
     Private Shared Function Arg(args As List(Of SqlArg), name As String, position As Integer, Optional otherName As String = Nothing) As Object

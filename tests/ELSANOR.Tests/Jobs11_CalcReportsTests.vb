@@ -425,6 +425,36 @@ Public Class Jobs11_CalcReportsTests
         Assert.Contains("""840"","""",""11100"",""20.000"",""70.000"","""","""",""2"",""0"",""1""", lines)
     End Sub
 
+    ' 11.5 0409664 → export to KLIKO, for a month the bank's figures have nothing in: the report is prepared and its
+    ' file written, with the sections' totals of zero.
+    <Fact>
+    Public Sub F664ExportToKliko_WritesAMonthWithoutOperations()
+        Dim folder = Path.Combine(Path.GetTempPath(), "F664_KLIKO_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Dim protocols = gPathProtokol
+        Dim main = MainWindow()
+        gPathProtokol = folder
+        Dim file = Path.Combine(folder, "F6640124.SAV")
+        Using answers = New ModalAnswers With {.Yes = True}
+            answers.Answer(Of Frm664_KLIKO)(
+                Sub(f)
+                    f.cmbYear.Text = "2024"
+                    f.cmbMonth.SelectedIndex = 0
+                    f.tbPath.Text = file
+                    f.btnRun.PerformClick()
+                End Sub)
+            Try
+                Run(main, "mnu664ExportKLIKO_Click")
+            Finally
+                CloseMainWindow()
+                gPathProtokol = protocols
+            End Try
+            Assert.True(answers.Texts.Any(Function(t) t.Contains("Подготовка информации для отчёта по форме 0409664 выполнена")), String.Join(" | ", answers.Texts))
+        End Using
+        Assert.True(IO.File.Exists(file))
+        Directory.Delete(folder, True)
+    End Sub
+
     ' 11.11 0409402 → export to PTK PSD: the marked bank's attributes and the month's exported cells are written to the
     ' exchange file.
     <Fact>
@@ -542,9 +572,11 @@ Public Class Jobs11_CalcReportsTests
         Assert.Equal("Иванов И.И.", GetPrivateIni(gAppName, gBANK_ID.ToString() & "_REPORT_664_OTV_FIO", gBCCASSETFileName))
     End Sub
 
-    ' 11.1 0409665: sections 1-3 calculated for the month and the head of the bank kept as a signatory of 0409665.
+    ' 11.1 0409665: sections 1-3 calculated for the month and the head of the bank kept as a signatory of 0409665; the
+    ' report of the month formed is then shown by «Просмотр».
     <Fact>
     Public Sub F665Report_CalculatesTheMonthAndKeepsTheSignatory()
+        Dim viewers As String() = Nothing
         Dim main = MainWindow()
         Using answers = New ModalAnswers().Answer(Of Frm665_2018)(
             Sub(f)
@@ -561,14 +593,20 @@ Public Class Jobs11_CalcReportsTests
                 f.tbE_TEL.Text = "100-00-00"
                 f.tbD_SIGN.Text = "05.06.2025"
                 f.btnMakeReport.PerformClick()
+                f.btnView.PerformClick()
+                viewers = Application.OpenForms.OfType(Of FrmReportViewer)().Select(Function(v) v.Text).ToArray()
             End Sub)
             Try
                 Run(main, "mnuF665_Click")
             Finally
+                For Each v In Application.OpenForms.OfType(Of FrmReportViewer)().ToList()
+                    v.Dispose()
+                Next
                 CloseMainWindow()
             End Try
             Assert.True(answers.Texts.Count = 1 AndAlso answers.Texts(0).Contains("успешно сформирован"), String.Join(" | ", answers.Texts))
         End Using
+        Assert.Equal({"Отчёт по форме 0409665 за " & MonthName(5) & " 2025 г."}, viewers)
         Dim saved = Rows(db.ConnectionString(), "UPOLNOMB_SELECT", "@FIO", "Кузнецов К.К.")
         Assert.Contains(saved.Rows.Cast(Of DataRow)(), Function(r) CStr(r("PR_665")) = "*")
     End Sub
