@@ -1374,7 +1374,7 @@ Public Class SqlStore
     ''' out of passed): a line naming a key reads that key's row only (an id of 0, a code '' none: a new UK card, a
     ''' counterparty without a country); VID_KONTR_SELECT @TYPE 3 and 4 (the contract cards' lists) the kinds that are not
     ''' credit agreements (TYPE 2); DOGOVOR_SELECT_BY_ID's @VID_KONTR a class (1 contracts, 5 credit agreements); the
-    ''' *_LAST_NPP procedures each contract's last version.</summary>
+    ''' *_LAST_NPP procedures each contract's last version; IN_PART_SELECT_BY_PS, for a UK on a contract, the counterparties of the UK and of its contract.</summary>
     Private Function NarrowedBy(name As String, info As ProcInfo, passed As Dictionary(Of String, Object)) As Func(Of Dictionary(Of String, Object), Boolean)
         Dim keyValue = If(info.Key <> "" AndAlso Not info.Key.Contains("+") AndAlso passed.ContainsKey(info.Key), passed(info.Key), Nothing)
         Dim notCredit = name = "VID_KONTR_SELECT" AndAlso passed.ContainsKey("TYPE") AndAlso (Normal(passed("TYPE")) = "3" OrElse Normal(passed("TYPE")) = "4")
@@ -1385,7 +1385,16 @@ Public Class SqlStore
             passed.Remove("VID_KONTR")
         End If
         Dim last = name.EndsWith("_LAST_NPP")
+        Dim partner As Object = Nothing, ofUk As Object = Nothing
+        If name = "IN_PART_SELECT_BY_PS" AndAlso passed.ContainsKey("PS_ID") Then
+            Dim ps As Table = Nothing
+            ofUk = passed("PS_ID")
+            Dim uk = If(tables.TryGetValue("PS", ps), ps.Rows.FirstOrDefault(Function(x) Normal(Cell(x, "PS_ID")) = Normal(ofUk)), Nothing)
+            partner = If(uk Is Nothing, DBNull.Value, Value(uk, "PARTNER_ID"))
+            If TypeOf partner Is DBNull Then partner = Nothing Else passed.Remove("PS_ID")
+        End If
         Return Function(r) (keyValue Is Nothing OrElse Normal(Cell(r, info.Key)) = Normal(keyValue)) AndAlso
+                           (partner Is Nothing OrElse Normal(Cell(r, "PARTNER_ID")) = Normal(partner) OrElse Normal(Cell(r, "PS_ID")) = Normal(ofUk)) AndAlso
                            (Not notCredit OrElse Normal(Cell(r, "TYPE")) <> "2") AndAlso
                            (Not credit.HasValue OrElse IsCredit(Value(r, "VID_KONTR")) = credit.Value) AndAlso
                            (Not last OrElse CInt(Computed("PR_LAST", r)) = 1)

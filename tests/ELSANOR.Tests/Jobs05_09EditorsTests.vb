@@ -9,24 +9,12 @@ Public Class Jobs05_09EditorsTests
         Me.db = db
     End Sub
 
-    ''' <summary>
-    ''' A foreign counterparty of the client, as the reference book saves it, and the reference lists a contract card
-    ''' reads (kinds of contracts and credit agreements, services, repayment-term codes).
-    ''' </summary>
     Private Shared Function Partner(jobs As DocumentJobs) As Integer
-        jobs.Insert("VID_KONTR_INSERT", "@KOD", "@TYPE", 4, "@NAMEVID", "Контракт")
-        jobs.Insert("VID_KONTR_INSERT", "@KOD", "@TYPE", 2, "@NAMEVID", "Кредитный договор")
-        jobs.Insert("VID_USLUG_INSERT", "@RC", "@KOD", "1", "@NAME_USLUG", "Услуги")
-        jobs.Insert("POGASHEN_INSERT", "@RC", "@KOD", "1", "@NAMEPOG", "до 30 дней")
-        Return jobs.Insert("IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", jobs.ResidentID, "@NAMEP", "Lieferant GmbH", "@KODS", "276", "@TYPE", "1", "@NAME_TYPE", "Юридическое лицо")
+        Return jobs.AddPartner()
     End Function
 
-    ''' <summary>A contract (of a kind of its own) with its counterparty, as FrmDOGOVOR_Contract saves it.</summary>
     Private Shared Function Contract(jobs As DocumentJobs, partnerID As Integer) As Integer
-        Dim kind = jobs.Insert("VID_KONTR_INSERT", "@KOD", "@TYPE", 4, "@NAMEVID", "Контракт")
-        Return jobs.Insert("DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", jobs.ResidentID, "@DOG_NPP", 1, "@LAST_DOG_NPP", 1, "@IS_CONTRACT", 1,
-                           "@VID_KONTR", CStr(kind), "@PARTNER_ID", partnerID, "@N_KONTR", "К-1", "@D_KONTR", New Date(2024, 1, 10), "@KVALK", "840",
-                           "@SUMK", 1000D, "@NAMEV", "Доллар США", "@D_END", New Date(2025, 12, 31))
+        Return jobs.AddContract("К-1")
     End Function
 
     Private Shared Function Contracts(jobs As DocumentJobs) As DataRow()
@@ -185,16 +173,13 @@ Public Class Jobs05_09EditorsTests
         End Using
     End Sub
 
-    ''' <summary>A UK (181-И) of a contract of the client, as FrmUK_Contract saves it.</summary>
     Private Shared Function Registered(jobs As DocumentJobs) As Integer
-        Dim dogovor = Contract(jobs, Partner(jobs))
-        Return jobs.Insert("UK_INSERT", "@PS_ID", "@RESIDENT_ID", jobs.ResidentID, "@N_PS", "24020001/1481/0000/1/1", "@D_PS", New Date(2024, 2, 1),
-                           "@PRIZ_138", "2", "@IS_CONTRACT", 1, "@KVALK", "840", "@DOG_ID", dogovor, "@DOG_NPP", 1)
+        Return jobs.RegisterUK()
     End Function
 
-    Private Shared Sub DocumentCodes(jobs As DocumentJobs)
-        jobs.Insert("CONFIRM_DOC_NAMES_INSERT", "@RC", "@KOD", "02_3", "@NAMED", "Акт выполненных работ")
-    End Sub
+    Private Shared Function NumberOf(jobs As DocumentJobs, ps As Integer) As String
+        Return CStr(jobs.Rows("UK_SELECT", "@PS_ID", ps).Rows(0)("N_PS"))
+    End Function
 
     ''' <summary>The document's fields as the user types them in the certificate card (181-И).</summary>
     Private Shared Sub EnterDocument(d As FrmSPR_CONFIRMD_181I, nDoc As String, sum As String)
@@ -212,7 +197,6 @@ Public Class Jobs05_09EditorsTests
     <Fact>
     Public Sub AddConfirmingDocumentsCertificate_SavesItsFirstDocument() ' 9.4
         Using jobs As New DocumentJobs(db)
-            DocumentCodes(jobs)
             Dim ps = Registered(jobs)
             Dim frm = jobs.Open(Of FrmMDI_SPD)(MDI.MDIForm.SPD)
             Dim number As String = Nothing
@@ -249,7 +233,6 @@ Public Class Jobs05_09EditorsTests
     <Fact>
     Public Sub AddDocumentToTheCurrentCertificate_NumbersItNext() ' 9.5
         Using jobs As New DocumentJobs(db)
-            DocumentCodes(jobs)
             Dim ps = Registered(jobs)
             Dim first = Document(jobs, ps)
             Dim frm = jobs.Open(Of FrmMDI_SPD)(MDI.MDIForm.SPD)
@@ -277,7 +260,6 @@ Public Class Jobs05_09EditorsTests
     <Fact>
     Public Sub EditDocumentOfACertificate_SavesTheChangedCard() ' 9.6
         Using jobs As New DocumentJobs(db)
-            DocumentCodes(jobs)
             Dim a = Document(jobs, Registered(jobs))
             Dim frm = jobs.Open(Of FrmMDI_SPD)(MDI.MDIForm.SPD)
             Dim shown As String = Nothing
@@ -302,13 +284,12 @@ Public Class Jobs05_09EditorsTests
     <Fact>
     Public Sub AddConfirmingDocument_SavesTheDocumentOfTheChosenUK() ' 9.3
         Using jobs As New DocumentJobs(db)
-            DocumentCodes(jobs)
             Dim ps = Registered(jobs)
             Dim frm = jobs.Open(Of FrmMDI_PD)(MDI.MDIForm.PD)
             Using answers = New ModalAnswers() With {.Yes = True}
                 answers.Answer(Of FrmPDD)(
                     Sub(d)
-                        d.cmbPS.SelectedIndex = d.cmbPS.FindStringExact("24020001/1481/0000/1/1")
+                        d.cmbPS.SelectedIndex = d.cmbPS.FindStringExact(NumberOf(jobs, ps))
                         d.cmbPRIZ_138.SelectedIndex = 2
                         d.tbD_DOC.Text = "01.05.2024"
                         d.tbN_GTD.Text = "А-3"
@@ -352,7 +333,7 @@ Public Class Jobs05_09EditorsTests
     Public Sub ConvertPassportTo181I_AfterTheUsersYes_ChangesItsForm() ' 6.15
         Using jobs As New DocumentJobs(db)
             Dim a = jobs.Insert("UK_INSERT", "@PS_ID", "@RESIDENT_ID", jobs.ResidentID, "@N_PS", "12100001/1481/0000/1/1", "@D_PS", New Date(2012, 10, 1),
-                                "@PRIZ_138", "1", "@IS_CONTRACT", 1)
+                                "@PRIZ_138", "1")
             Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
 
             jobs.Answering(Sub() frm.ToUK_ToPS(), DialogResult.Yes)
@@ -407,24 +388,24 @@ Public Class Jobs05_09EditorsTests
     <Fact>
     Public Sub ViewBankControlStatement_ShowsTheVBKOfTheUK() ' 6.10
         Using jobs As New DocumentJobs(db)
-            Registered(jobs)
+            Dim ps = Registered(jobs)
             Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
             Dim text = Viewed(jobs, Sub() frm.ViewVBK())
             Assert.True(jobs.Messages.Count = 0, String.Join(" | ", jobs.Messages))
             Assert.Contains("VBK_CONTRACT_181I", text)
-            Assert.Contains("24020001/1481/0000/1/1", text)
+            Assert.Contains(NumberOf(jobs, ps), text)
         End Using
     End Sub
 
     <Fact>
     Public Sub ViewVBKSectionI_ShowsTheRegistrationInformation() ' 6.11
         Using jobs As New DocumentJobs(db)
-            Registered(jobs)
+            Dim ps = Registered(jobs)
             Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
             Dim text = Viewed(jobs, Sub() frm.ViewVBK_R1())
             Assert.True(jobs.Messages.Count = 0, String.Join(" | ", jobs.Messages))
             Assert.Contains("VBK_CONTRACT_181I", text)
-            Assert.Contains("24020001/1481/0000/1/1", text)
+            Assert.Contains(NumberOf(jobs, ps), text)
         End Using
     End Sub
 
@@ -435,9 +416,6 @@ Public Class Jobs05_09EditorsTests
         Try
             Using jobs As New DocumentJobs(db)
                 Dim ps = Registered(jobs)
-                ' The counterparty and the registration record of the UK, as its card saves them.
-                jobs.Insert("IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", ps, "@NAMEP", "Lieferant GmbH", "@KODS", "276", "@NAMES", "ГЕРМАНИЯ")
-                jobs.Insert("PS_PEREVOD_INSERT", "@PEREVOD_ID", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", ps, "@NPP", 1, "@REGNB", "1000/0000", "@D_OFORM_PEREVOD", New Date(2024, 2, 1))
                 ReadBCCASSET()
                 Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
                 Dim name As String = Nothing
@@ -452,7 +430,7 @@ Public Class Jobs05_09EditorsTests
                     Assert.True(answers.Texts.Count = 1, String.Join(" | ", answers.Texts))
                     Assert.Contains("Формирование XML-файла выполнено.", answers.Texts(0))
                 End Using
-                Assert.StartsWith("PS24020001_1481_0000_1_1_", name)
+                Assert.StartsWith("PS" & NumberOf(jobs, ps).Replace("/", "_") & "_", name)
                 Dim xml = IO.File.ReadAllText(IO.Path.Combine(folder, name), Text.Encoding.GetEncoding(1251))
                 Assert.Contains("Lieferant GmbH", xml)
                 Assert.Contains("ГЕРМАНИЯ", xml)

@@ -39,6 +39,68 @@ Public Class DocumentJobs
         End Using
     End Function
 
+    ''' <summary>A counterparty of the client, as its card (FrmIn_PartnerD) saves it.</summary>
+    Public Function AddPartner(Optional name As String = "Lieferant GmbH") As Integer
+        Return Insert("IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", ResidentID, "@NAMEP", name, "@KODS", "276", "@TYPE", "1")
+    End Function
+
+    ''' <summary>
+    ''' A contract (credit: a credit agreement) of 1000 USD from 10.01.2024 to 31.12.2025 with the client's first
+    ''' counterparty, entered in its card from the contract list's «Добавить»; returns its DOG_ID.
+    ''' </summary>
+    Public Function AddContract(nKontr As String, Optional credit As Boolean = False) As Integer
+        If Rows("IN_PART_SELECT", "@RESIDENT_ID", ResidentID).Rows.Count = 0 Then AddPartner()
+        Dim frm = Open(Of FrmMDI_DOGOVOR)(MDI.MDIForm.Dogovor)
+        Dim enter = Sub(partners As ComboBox, number As TextBox, dated As TextBox, currency As ComboBox, sum As TextBox, ends As TextBox)
+                        partners.SelectedIndex = 0
+                        number.Text = nKontr
+                        dated.Text = "10.01.2024"
+                        currency.SelectedIndex = currency.FindStringExact("840")
+                        sum.Text = "1000"
+                        ends.Text = "31.12.2025"
+                    End Sub
+        Using answers As New ModalAnswers()
+            answers.Answer(Of FrmDOGOVOR_Contract)(Sub(d)
+                                                       enter(d.cmbListInPartner, d.tbN_KONTR, d.tbD_KONTR, d.cmbKVALK, d.tbSUMK, d.tbD_END)
+                                                       d.btnSave.PerformClick()
+                                                   End Sub)
+            answers.Answer(Of FrmDOGOVOR_Credit)(Sub(d)
+                                                     enter(d.cmbListInPartner, d.tbN_KONTR, d.tbD_KONTR, d.cmbKVALK, d.tbSUMK, d.tbD_END)
+                                                     d.cmbF2_R3_G10.SelectedIndex = 0
+                                                     d.btnSave.PerformClick()
+                                                 End Sub)
+            frm.Add(Not credit)
+            Assert.True(answers.Texts.Count = 1 AndAlso answers.Texts(0).Contains("добавлен"), String.Join(" | ", answers.Texts))
+        End Using
+        Return CInt(Rows("DOGOVOR_SELECT_LAST_NPP", "@RESIDENT_ID", ResidentID).Rows.Cast(Of DataRow).Single(Function(r) CStr(r("N_KONTR")) = nKontr)("DOG_ID"))
+    End Function
+
+    ''' <summary>
+    ''' A UK of the 181-И form registered on a new contract (credit: a credit agreement) in its card from the UK list's
+    ''' «Добавить»: the client a legal entity (as its card saves it), the kind, the client's sign, the way and date the
+    ''' documents came and the contract chosen; returns its PS_ID.
+    ''' </summary>
+    Public Function RegisterUK(Optional credit As Boolean = False) As Integer
+        Rows("RESIDENTS_UPDATE", "@RESIDENT_ID", ResidentID, "@TYPE", "U", "@DGR", New Date(2010, 1, 15), "@OGRN", "1027700000001", "@INN", "7700000001", "@KPP", "770001001")
+        AddContract(If(credit, "КД-1", "К-1"), credit)
+        Dim frm = Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+        Dim fill = Sub(card As Form)
+                       Jobs06_UkMoreTests.OnCard(card, Sub()
+                                                           Jobs06_UkMoreTests.Pick(card, "cmbContractCode", If(credit, "5", "1"))
+                                                           Jobs06_UkMoreTests.Pick(card, "cmbPR_RES", "1")
+                                                           Jobs06_UkMoreTests.Pick(card, "cmbTYPE_DOC_PRED", "2")
+                                                           Jobs06_UkMoreTests.Field(card, "tbDATE_DOC_PRED").Text = Common.gBaseDate.ToString("dd.MM.yyyy")
+                                                           Jobs06_UkMoreTests.WhenOpen(Of FrmDogovorSelection)(Sub(f) Handler(f, "btnSelect_Click", f, EventArgs.Empty))
+                                                           Handler(card, "btnDogovorSelect_Click", card, EventArgs.Empty)
+                                                           Handler(card, "btnSave_Click", card, EventArgs.Empty)
+                                                       End Sub)
+                   End Sub
+        If credit Then Driving(Of FrmUK_Credit)(Sub() frm.Add(False), fill, DialogResult.Yes) Else Driving(Of FrmUK_Contract)(Sub() frm.Add(True), fill, DialogResult.Yes)
+        Assert.True(Messages.Last().StartsWith("Информация о постановке на учёт"), String.Join(" | ", Messages))
+        Messages.Clear()
+        Return Rows("UK_SELECT", "@RESIDENT_ID", ResidentID).Rows.Cast(Of DataRow).Max(Function(r) CInt(r("PS_ID")))
+    End Function
+
     ''' <summary>The rows a procedure answers, read as the program reads them.</summary>
     Public Function Rows(procedure As String, ParamArray values As Object()) As DataTable
         Using con As New SqlConnection(db.ConnectionString())

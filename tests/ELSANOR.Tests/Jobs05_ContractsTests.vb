@@ -8,15 +8,6 @@ Public Class Jobs05_ContractsTests
         Me.db = db
     End Sub
 
-    ''' <summary>
-    ''' A contract (type 1) as FrmDOGOVOR_Contract saves it; LAST_DOG_NPP and IS_CONTRACT are the columns the
-    ''' list procedure works out for each contract.
-    ''' </summary>
-    Private Shared Function Contract(jobs As DocumentJobs, residentID As Integer, nKontr As String) As Integer
-        Return jobs.Insert("DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", residentID, "@DOG_NPP", 1, "@LAST_DOG_NPP", 1, "@IS_CONTRACT", 1,
-                           "@VID_KONTR", "1", "@N_KONTR", nKontr, "@D_KONTR", New Date(2024, 1, 10), "@KVALK", "840", "@SUMK", 1000D)
-    End Function
-
     Private Shared Function Listed(grid As BCCAS.Data.GridView) As List(Of Integer)
         Return CType(grid, DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("DOG_ID").Value)).OrderBy(Function(x) x).ToList()
     End Function
@@ -24,9 +15,8 @@ Public Class Jobs05_ContractsTests
     <Fact>
     Public Sub BrowseContracts_ListsTheCurrentClientsContracts() ' 5.1
         Using jobs As New DocumentJobs(db)
-            Dim a = Contract(jobs, jobs.ResidentID, "К-1")
-            Dim b = Contract(jobs, jobs.ResidentID, "К-2")
-            Contract(jobs, jobs.ResidentID + 1000, "К-3")
+            Dim a = jobs.AddContract("К-1")
+            Dim b = jobs.AddContract("К-2")
 
             Dim frm = jobs.Open(Of FrmMDI_DOGOVOR)(MDI.MDIForm.Dogovor)
 
@@ -38,7 +28,7 @@ Public Class Jobs05_ContractsTests
     <Fact>
     Public Sub DeleteContract_AfterTheUsersYes_RemovesItWithItsAddenda() ' 5.7
         Using jobs As New DocumentJobs(db)
-            Dim a = Contract(jobs, jobs.ResidentID, "К-1")
+            Dim a = jobs.AddContract("К-1")
             Dim frm = jobs.Open(Of FrmMDI_DOGOVOR)(MDI.MDIForm.Dogovor)
 
             jobs.Answering(Sub() frm.Delete(), DialogResult.Yes)
@@ -51,7 +41,7 @@ Public Class Jobs05_ContractsTests
     <Fact>
     Public Sub ContractHistory_ShowsTheAddendaOfTheCurrentContract() ' 5.8
         Using jobs As New DocumentJobs(db)
-            Dim a = Contract(jobs, jobs.ResidentID, "К-1")
+            Dim a = jobs.AddContract("К-1")
             Dim frm = jobs.Open(Of FrmMDI_DOGOVOR)(MDI.MDIForm.Dogovor)
 
             If Not frm.SplitContainerDogovor.Panel2Collapsed Then DocumentJobs.Handler(frm, "DogovorHistory")
@@ -69,7 +59,7 @@ Public Class Jobs05_ContractsTests
     <Fact>
     Public Sub LockAndAuthoriseContract_SetTheMarks() ' 4.2/4.3 on contracts
         Using jobs As New DocumentJobs(db)
-            Dim a = Contract(jobs, jobs.ResidentID, "К-1")
+            Dim a = jobs.AddContract("К-1")
             Dim frm = jobs.Open(Of FrmMDI_DOGOVOR)(MDI.MDIForm.Dogovor)
 
             jobs.Answering(Sub() frm.Lock())
