@@ -82,7 +82,7 @@ Public Class DocumentJobs
     ''' </summary>
     Public Function RegisterUK(Optional credit As Boolean = False) As Integer
         Rows("RESIDENTS_UPDATE", "@RESIDENT_ID", ResidentID, "@TYPE", "U", "@DGR", New Date(2010, 1, 15), "@OGRN", "1027700000001", "@INN", "7700000001", "@KPP", "770001001")
-        AddContract(If(credit, "КД-1", "К-1"), credit)
+        AddContract(If(credit, "КД-", "К-") & (Rows("DOGOVOR_SELECT_LAST_NPP", "@RESIDENT_ID", ResidentID).Rows.Count + 1), credit)
         Dim frm = Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
         Dim fill = Sub(card As Form)
                        Jobs06_UkMoreTests.OnCard(card, Sub()

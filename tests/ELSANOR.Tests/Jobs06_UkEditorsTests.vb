@@ -8,11 +8,8 @@ Public Class Jobs06_UkEditorsTests
         Me.db = db
     End Sub
 
-    ''' <summary>The client typed a legal entity, as the client card saves it; a registered contract of it in the 181-И form.</summary>
     Private Shared Function Registered(jobs As DocumentJobs, nPS As String, Optional isContract As Integer = 1) As Integer
-        jobs.Rows("RESIDENTS_UPDATE", "@RESIDENT_ID", jobs.ResidentID, "@TYPE", "U", "@DGR", New Date(2010, 1, 15))
-        Return jobs.Insert("UK_INSERT", "@PS_ID", "@RESIDENT_ID", jobs.ResidentID, "@N_PS", nPS, "@D_PS", New Date(2024, 2, 1),
-                           "@PRIZ_138", "2", "@IS_CONTRACT", isContract, "@NAMEB_OFORM", "АО «Банк»", "@NAMER", "ООО «Документы»", "@OGRN", "1027700000001", "@INN", "7700000001", "@KPP", "770001001", "@DOG_ID", 1, "@DOG_NPP", 1, "@DGR", New Date(2010, 1, 15), "@P_KODS", "840")
+        Return Jobs06_UkMoreTests.Registered(jobs, nPS, isContract)
     End Function
 
     <Fact>

@@ -8,11 +8,16 @@ Public Class Jobs06_UkMoreTests
         Me.db = db
     End Sub
 
-    ''' <summary>The client typed a legal entity, as the client card saves it; a registered contract of it (PRIZ_138 "2" the 181-И form, "" a passport of 117-И).</summary>
+    ''' <summary>
+    ''' A registered contract of the client: of the 181-И form (PRIZ_138 "2") registered in the UK card on a new contract
+    ''' (isContract 0: a credit agreement); a passport of an older form ("1" 138-И, "" 117-И) of the client typed a legal
+    ''' entity, as its card saves it.
+    ''' </summary>
     Friend Shared Function Registered(jobs As DocumentJobs, nPS As String, Optional isContract As Integer = 1, Optional priz138 As String = "2") As Integer
+        If priz138 = "2" Then Return jobs.RegisterUK(isContract = 0)
         jobs.Rows("RESIDENTS_UPDATE", "@RESIDENT_ID", jobs.ResidentID, "@TYPE", "U", "@DGR", New Date(2010, 1, 15))
         Return jobs.Insert("UK_INSERT", "@PS_ID", "@RESIDENT_ID", jobs.ResidentID, "@N_PS", nPS, "@D_PS", New Date(2024, 2, 1),
-                           "@PRIZ_138", priz138, "@IS_CONTRACT", isContract, "@NAMEB_OFORM", "АО «Банк»", "@NAMER", "ООО «Документы»", "@OGRN", "1027700000001", "@INN", "7700000001", "@KPP", "770001001", "@DOG_ID", 1, "@DOG_NPP", 1, "@DGR", New Date(2010, 1, 15), "@F2_R3_G10___F2_R3_1_G9", "1")
+                           "@PRIZ_138", priz138, "@NAMEB_OFORM", "АО «Банк»", "@NAMER", "ООО «Документы»", "@OGRN", "1027700000001", "@INN", "7700000001", "@KPP", "770001001", "@DGR", New Date(2010, 1, 15))
     End Function
 
     Friend Shared Function Field(frm As Form, name As String) As Control
@@ -92,10 +97,7 @@ Public Class Jobs06_UkMoreTests
     ''' </summary>
     Private Shared Function AddingTradeContract(jobs As DocumentJobs, documentsGiven As Boolean, Optional seen As System.Action(Of Form) = Nothing) As Integer
         jobs.Rows("RESIDENTS_UPDATE", "@RESIDENT_ID", jobs.ResidentID, "@TYPE", "U", "@DGR", New Date(2010, 1, 15), "@OGRN", "1027700000001", "@INN", "7700000001", "@KPP", "770001001")
-        Dim partner = jobs.Insert("IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", jobs.ResidentID, "@NAMEP", "Lieferant GmbH", "@KODS", "276", "@TYPE", "1", "@NAME_TYPE", "Юридическое лицо")
-        Dim dog = jobs.Insert("DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", jobs.ResidentID, "@DOG_NPP", 1, "@LAST_DOG_NPP", 1, "@IS_CONTRACT", 1,
-                              "@VID_KONTR", "1", "@PARTNER_ID", partner, "@N_KONTR", "К-1", "@D_KONTR", New Date(2024, 1, 10), "@KVALK", "840",
-                              "@SUMK", 1000D, "@NAMEV", "Доллар США", "@D_END", New Date(2025, 12, 31))
+        Dim dog = jobs.AddContract("К-1")
         Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
 
         jobs.Driving(Of FrmUK_Contract)(Sub() frm.Add(True),
@@ -125,9 +127,7 @@ Public Class Jobs06_UkMoreTests
             Assert.Equal(dog, CInt(uk("DOG_ID")))
 
             ' Its VBK, built by the program's own builder (the one 6.7, 13.17 and 16.3 call), carries the registration
-            ' record the card saved. The counterparty is linked as the builder's IN_PART_SELECT_BY_PS finds it here.
-            Dim partner = jobs.Rows("IN_PART_SELECT", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single()
-            jobs.Rows("IN_PART_UPDATE", "@PARTNER_ID", partner("PARTNER_ID"), "@PS_ID", uk("PS_ID"))
+            ' record the card saved.
             Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "ukvbk_" & Guid.NewGuid().ToString("N"))
             IO.Directory.CreateDirectory(folder)
             ' The builder names its file folder & "\" & name, as it is here.
@@ -162,10 +162,7 @@ Public Class Jobs06_UkMoreTests
     Public Sub RegisterCreditAgreement_SavesTheNewUKWithItsGeneratedNumber() ' 6.3
         Using jobs As New DocumentJobs(db)
             jobs.Rows("RESIDENTS_UPDATE", "@RESIDENT_ID", jobs.ResidentID, "@TYPE", "U", "@DGR", New Date(2010, 1, 15), "@OGRN", "1027700000001", "@INN", "7700000001", "@KPP", "770001001")
-            Dim partner = jobs.Insert("IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", jobs.ResidentID, "@NAMEP", "Kreditgeber AG", "@KODS", "276", "@TYPE", "1", "@NAME_TYPE", "Юридическое лицо")
-            Dim dog = jobs.Insert("DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", jobs.ResidentID, "@DOG_NPP", 1, "@LAST_DOG_NPP", 1, "@IS_CONTRACT", 0,
-                                  "@VID_KONTR", "5", "@PARTNER_ID", partner, "@N_KONTR", "КД-1", "@D_KONTR", New Date(2024, 1, 10), "@KVALK", "840",
-                                  "@SUMK", 5000D, "@NAMEV", "Доллар США", "@D_END", New Date(2026, 12, 31), "@F2_R3_G10___F2_R3_1_G9", "1")
+            Dim dog = jobs.AddContract("КД-1", credit:=True)
             Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
 
             jobs.Driving(Of FrmUK_Credit)(Sub() frm.Add(False),
@@ -194,9 +191,9 @@ Public Class Jobs06_UkMoreTests
     Public Sub ReRegisterDealPassport_AddsTheNextReRegistration() ' 6.5 (a passport of 117-И with one re-registration)
         Using jobs As New DocumentJobs(db)
             Dim a = Registered(jobs, "06120001/1000/0000/1/0", priz138:="")
-            Dim dog = jobs.Insert("DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", jobs.ResidentID, "@DOG_NPP", 1, "@LAST_DOG_NPP", 1, "@IS_CONTRACT", 1,
+            Dim dog = jobs.Insert("DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", jobs.ResidentID, "@DOG_ID_ORIGINAL", 0,
                                   "@VID_KONTR", "1", "@N_KONTR", "К-1", "@D_KONTR", New Date(2006, 11, 10), "@KVALK", "840", "@SUMK", 1000D, "@D_END", New Date(2026, 12, 31))
-            jobs.Rows("UK_UPDATE", "@PS_ID", a, "@DOG_ID", dog, "@D_PS", New Date(2006, 12, 1))
+            jobs.Rows("UK_UPDATE", "@PS_ID", a, "@DOG_ID", dog, "@DOG_NPP", 1, "@D_PS", New Date(2006, 12, 1))
             jobs.Insert("RAZRESH_INSERT", "@RAZR_ID", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a, "@VALK", "840", "@SUM_RAZR", 1000D)
             jobs.Insert("PS_MOD_INSERT", "@MOD_ID", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a, "@N_PS_MOD", "1", "@D_PS_MOD", New Date(2007, 3, 1))
             Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
@@ -269,7 +266,6 @@ Public Class Jobs06_UkMoreTests
     Public Sub DocumentFromATransferredVBK_IsAddedToSectionIII() ' 6.6
         Using jobs As New DocumentJobs(db)
             Dim a = Registered(jobs, "24020001/1481/0000/1/1")
-            jobs.Insert("CONFIRM_DOC_NAMES_INSERT", "@RC", "@KOD", "02_3", "@NAMED", "Акт выполненных работ")
             Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
 
             jobs.Driving(Of FrmUK_Contract)(Sub() frm.Edit(),
@@ -306,8 +302,6 @@ Public Class Jobs06_UkMoreTests
     Public Sub GasPaymentRequest172U_IsFormedWithItsMessages() ' 6.7 (the UK's counterparty, transfer row and payment as the VBK reads them)
         Using jobs As New DocumentJobs(db)
             Dim a = Registered(jobs, "24020001/1481/0000/1/1")
-            jobs.Insert("IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a, "@NAMEP", "Gas Supplier Ltd", "@KODS", "840", "@NAMES", "США")
-            jobs.Insert("PS_PEREVOD_INSERT", "@PEREVOD_ID", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a, "@NPP", 1, "@REGNB", "1000/0000")
             jobs.Insert("OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a, "@DIRECTION", "1", "@D_REFER", New Date(2024, 3, 1), "@KODOP", "11100", "@VALP", "840", "@SUMP", 100D)
             ReadBCCASSET()
             Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
@@ -322,7 +316,7 @@ Public Class Jobs06_UkMoreTests
             Dim request = jobs.Rows("U172_INFO_SELECT", "@PS_ID", a).Rows.Cast(Of DataRow).Single()
             Assert.Equal(1, CInt(request("INFO_RESULT")))
             Dim files = jobs.Rows("U172_INFO_SELECT_BY_ID", "@NPP", request("NPP")).Rows(0)
-            Assert.Contains("<Pasport>24020001/1481/0000/1/1</Pasport>", Text.Encoding.ASCII.GetString(CType(files("ES_XML"), Byte())))
+            Assert.Contains("<Pasport>" & CStr(jobs.Rows("UK_SELECT", "@PS_ID", a).Rows(0)("N_PS")) & "</Pasport>", Text.Encoding.ASCII.GetString(CType(files("ES_XML"), Byte())))
             Assert.Contains("<Kod_Plat>11100</Kod_Plat>", Text.Encoding.ASCII.GetString(CType(files("ES_XML_DOP"), Byte())))
             Assert.NotEmpty(CType(files("ES_PDF"), Byte()))
         End Using

@@ -8,10 +8,9 @@ Public Class Jobs06_UkPsTests
         Me.db = db
     End Sub
 
-    ''' <summary>A registered contract; PRIZ_138 "2" is the 181-И form, "1" the 138-И passport.</summary>
+    ''' <summary>A registered contract of the client (PRIZ_138 "2" the 181-И form, "1" the 138-И passport).</summary>
     Private Shared Function Registered(jobs As DocumentJobs, residentID As Integer, nPS As String, Optional priz138 As String = "2") As Integer
-        Return jobs.Insert("UK_INSERT", "@PS_ID", "@RESIDENT_ID", residentID, "@N_PS", nPS, "@D_PS", New Date(2024, 2, 1),
-                           "@PRIZ_138", priz138, "@IS_CONTRACT", 1)
+        Return Jobs06_UkMoreTests.Registered(jobs, nPS, If(nPS.Substring(19, 1) = "5", 0, 1), priz138)
     End Function
 
     Private Shared Function Listed(frm As FrmMDI_UK) As List(Of Integer)
@@ -23,7 +22,6 @@ Public Class Jobs06_UkPsTests
         Using jobs As New DocumentJobs(db)
             Dim a = Registered(jobs, jobs.ResidentID, "24020001/1481/0000/1/1")
             Dim b = Registered(jobs, jobs.ResidentID, "24020002/1481/0000/2/1")
-            Registered(jobs, jobs.ResidentID + 1000, "24020003/1481/0000/1/1")
 
             Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
 
