@@ -23,7 +23,7 @@ Public Class Jobs11_ReportsTests
             Next
             cmd.Parameters.Add(key, SqlDbType.Int).Direction = ParameterDirection.Output
             cmd.ExecuteNonQuery()
-            Return CInt(cmd.Parameters(key).Value)
+            Return If(TypeOf cmd.Parameters(key).Value Is DBNull, 0, CInt(cmd.Parameters(key).Value))
         End Using
     End Function
 
@@ -87,7 +87,7 @@ Public Class Jobs11_ReportsTests
     ' 11.29 Declarations registered by customs: the DT of the bank reach the report.
     <Fact>
     Public Sub DeclarationsByCustoms_ShowsTheDeclarations()
-        Insert("GTD_INSERT", "@PS_ID", "@GTD_ID", 1, "@ND", "10702010/010120/0000001", "@G442", "КОНТРАКТ-1")
+        Insert("GTD_INSERT", "@PS_ID", "@GTD_ID", 1, "@N_PC", "", "@ND", "10702010/010120/0000001", "@G442", "КОНТРАКТ-1")
         Dim form As New FrmGTD_OTCHET()
         Dim text = Run(form, Sub()
                   End Sub, "btnPrint_Click")
@@ -282,7 +282,7 @@ Public Class Jobs11_ReportsTests
     <Fact>
     Public Sub DTFromFTS_ListsTheDeclarations()
         Insert("RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «ФТС»", "@NAMER_FOR_LIST", "ООО «ФТС»")
-        Insert("GTD_INSERT", "@PS_ID", "@GTD_ID", 2, "@ND", "10702010/050524/0000555")
+        Insert("GTD_INSERT", "@PS_ID", "@GTD_ID", 2, "@N_PC", "", "@ND", "10702010/050524/0000555")
         Dim form As New FrmDT_LOAD_REPORT()
         Run(form, Sub()
                   End Sub, "btnPrint_Click")

@@ -86,7 +86,7 @@ Public Class Jobs16_MoreTests
                         distributed = f.gridHand.Rows.Cast(Of DataGridViewRow).Single()
                     End Sub)
                 Run(main, "mnuRaspredPD_Click")
-                Assert.Equal({"Распределение ПД на Платежи: Распределение выполнено успешно. OK"}, answers.Texts)
+                Assert.Equal({"Распределение ПД на Платежи (Экспорт товаров): Распределение выполнено успешно. OK"}, answers.Texts)
             End Using
             Assert.Equal(ids(2), CInt(distributed.Cells("H_OPL_ID").Value))
             Assert.Equal(100D, CDec(distributed.Cells("H_SUM_RASPR_THIS_PD").Value))
