@@ -16,9 +16,9 @@ Public Class FrmPrintImage
     Private Sub FrmPrintImage_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' Disposing the page removes it from TabList. It is the first and selected page, so the
-        ' selected tab is set explicitly right after.
-        TabNotVisible.Dispose()
+        ' selected tab is set first (under Mono a page selected after the selected one is disposed stays hidden).
         TabList.SelectedTab = TabVBK
+        TabNotVisible.Dispose()
 
         tbPathLOGO_PS.Text = gPath_LOGO_PS
         tbPathEP_PS.Text = gPath_EP_PS

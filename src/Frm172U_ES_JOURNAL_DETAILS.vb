@@ -55,8 +55,8 @@ Public Class Frm172U_ES_JOURNAL_DETAILS
 
         ' Disposing the empty first page removes it from TabFilter, leaving only the message and
         ' search tabs.
-        TabNotVisible.Dispose()
         TabFilter.SelectedTab = TabCurEM
+        TabNotVisible.Dispose()
 
         ' Items must be added before FillGrid, because FillFieldsCurEM selects them by index 0 to
         ' 2.

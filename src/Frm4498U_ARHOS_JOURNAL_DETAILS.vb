@@ -36,8 +36,8 @@ Public Class Frm4498U_ARHOS_JOURNAL_DETAILS
 
         ' Disposing the placeholder page removes it from TabFilter, which leaves TabCurEM as the
         ' only page.
-        TabNotVisible.Dispose()
         TabFilter.SelectedTab = TabCurEM
+        TabNotVisible.Dispose()
 
 
         cmbStatus_Check.Items.Clear()

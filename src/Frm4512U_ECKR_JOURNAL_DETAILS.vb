@@ -60,9 +60,9 @@ Public Class Frm4512U_ECKR_JOURNAL_DETAILS
     Private Sub Frm4512_JOURNALD_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' Removing the empty first page leaves only the message tab and the search tab. The
-        ' designer selects that empty page, so the message tab is selected right after.
-        TabNotVisible.Dispose()
+        ' designer selects that empty page, so the message tab is selected before it goes.
         TabFilter.SelectedTab = TabCurEM
+        TabNotVisible.Dispose()
 
         cmbStatus_Check.Items.Clear()
         cmbStatus_Check.Items.Add("Отправлено (ожидает квитанции о принятии/непринятии)")

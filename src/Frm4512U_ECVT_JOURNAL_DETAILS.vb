@@ -71,9 +71,9 @@ Public Class Frm4512U_ECVT_JOURNAL_DETAILS
     Private Sub Frm4512_JOURNALD_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Removing the blank first tab leaves only the current-message and search tabs, and the
         ' designer selects that blank tab by default.
-        TabNotVisible.Dispose()
-
         TabFilter.SelectedTab = TabCurEM
+
+        TabNotVisible.Dispose()
 
         ' Заполняем комбобокс по статусам
         cmbStatus_Check.Items.Clear()

@@ -67,10 +67,10 @@ Public Class Frm4512U_ECVT_JOURNAL_KVIT_RECEIVE
 
     Private Sub Frm4512_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        ' The designer leaves the empty TabNotVisible selected at index 0. Disposing it removes it
-        ' from TabFilter, and TabCurEM is then selected explicitly.
-        TabNotVisible.Dispose()
+        ' The designer leaves the empty TabNotVisible selected at index 0. TabCurEM is selected
+        ' explicitly first, then disposing TabNotVisible removes it from TabFilter.
         TabFilter.SelectedTab = TabCurEM
+        TabNotVisible.Dispose()
 
         ' Both buttons start disabled. FillGrid then sets the receipt label, and
         ' LblImageInDB_TextChanged turns them on only if the current row holds a receipt.

@@ -42,8 +42,8 @@ Public Class Frm4512U_ESKR_JOURNAL_DETAILS
     Private Sub Frm4512_JOURNALD_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ' Disposing the page also removes it from TabFilter, leaving only the message and search
         ' pages.
-        TabNotVisible.Dispose()
         TabFilter.SelectedTab = TabCurEM
+        TabNotVisible.Dispose()
         With cmbStatus_Check
             .Items.Clear()
             .Items.Add("Отправлено (ожидает квитанции о принятии/непринятии)")

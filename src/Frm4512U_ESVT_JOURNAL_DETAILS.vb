@@ -32,8 +32,8 @@ Public Class Frm4512U_ESVT_JOURNAL_DETAILS
     Private Sub Frm4512_JOURNALD_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The empty first tab is removed so TabFilter opens with only the current-message and
         ' search tabs.
-        TabNotVisible.Dispose()
         TabFilter.SelectedTab = TabCurEM
+        TabNotVisible.Dispose()
 
         ' The item order is the index-to-status mapping used by FillFieldsCurEM and btnSave_Click.
         ' Reordering these lines changes which status gets saved.

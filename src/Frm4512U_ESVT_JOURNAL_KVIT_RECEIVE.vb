@@ -50,8 +50,8 @@ Public Class Frm4512U_ESVT_JOURNAL_KVIT_RECEIVE
 
         ' The placeholder tab is removed at load, leaving the current-document tab and the search
         ' tab.
-        TabNotVisible.Dispose()
         TabFilter.SelectedTab = TabCurEM
+        TabNotVisible.Dispose()
 
         btnDelReplyInDB.Enabled = False
         btnShowReplyInDB.Enabled = False

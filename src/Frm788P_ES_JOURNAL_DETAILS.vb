@@ -44,8 +44,8 @@ Partial Public Class Frm788P_ES_JOURNAL_DETAILS
 	'#############################################################################
 	Private Sub Frm788P_JOURNALD_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 		' Only TabCurEM remains, so the filter tab control always shows the current message.
-		TabNotVisible.Dispose()
 		TabFilter.SelectedTab = TabCurEM
+		TabNotVisible.Dispose()
 		cmbStatus_Check.Items.Clear()
 		' Item order is part of the contract. Index 0 means NULL, 1 means "1" and 2 means "0" in
 		' FillFieldsCurEM and btnSave_Click. AutoFillStatusEM looks items up by exact text.

@@ -58,8 +58,8 @@ Partial Public Class Frm788P_ZAPROS_JOURNAL_DETAILS
     Private Sub Frm788P_JOURNALD_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Disposing the empty first page removes it from TabFilter, leaving only the
         ' current-request tab.
-        Me.TabNotVisible.Dispose()
         TabFilter.SelectedTab = Me.TabCurEM
+        Me.TabNotVisible.Dispose()
 
         ' The item order is the index mapping used by FillFieldsCurEM and btnSave_Click: index 0
         ' saves NULL, 1 saves 1, 2 saves 0. AutoFillStatusEM finds items by exact text, so

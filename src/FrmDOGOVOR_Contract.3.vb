@@ -22,7 +22,9 @@ Partial Public Class FrmDOGOVOR_Contract
             If Me._dog_id > 0 And Me._dog_npp > 0 Then ADD_CURRENT_DOGOVOR = True ' Значение флага, что нужно добавлять договор
         End If
 
-        ' Disposing these pages removes them from TabPS_Contract for the life of the form.
+        ' Disposing these pages removes them from TabPS_Contract for the life of the form; the first
+        ' page is selected before (under Mono a page selected after the selected one is disposed stays hidden).
+        Me.TabPS_Contract.SelectedTab = Me.TabContractRekvizit
         Me.TabPageNull.Dispose()
         Me.TabITOGO.Dispose()
 

@@ -59,7 +59,9 @@ Partial Public Class FrmDOGOVOR_Credit
             End If
         End If
 
-        ' Disposing a TabPage removes it from its TabControl, so these pages are never shown.
+        ' Disposing a TabPage removes it from its TabControl, so these pages are never shown; the first
+        ' page is selected before (under Mono a page selected after the selected one is disposed stays hidden).
+        TabPS_Contract.SelectedTab = TabContractRekvizit
         TabPageNull.Dispose()
         TabITOGO.Dispose()
 

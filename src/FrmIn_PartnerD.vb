@@ -30,8 +30,8 @@ Partial Public Class FrmIn_PartnerD
         Dim ret As Integer
 
         ' скрыть страницу
-        TabNotVisible.Dispose()
         TabIn_Partner.SelectedTab = TabOsnRekv
+        TabNotVisible.Dispose()
 
         If BCCAS.Current.User.IsAUDIT Then
             BtnAdd.Enabled = False

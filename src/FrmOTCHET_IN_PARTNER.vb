@@ -9,9 +9,9 @@ Public Class FrmOTCHET_IN_PARTNER
 
         Dim LErr As Integer
 
-        TabNotVisible.Dispose() '---чтобы не было видно при шаринге
-
         TabOTCHET.SelectedTab = TabResidents
+
+        TabNotVisible.Dispose() '---чтобы не было видно при шаринге
 
         cmbGroups.Items.Clear()
         DS_Groups.Clear()

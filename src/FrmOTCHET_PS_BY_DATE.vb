@@ -44,8 +44,8 @@ Public Class FrmOTCHET_PS_BY_DATE
 
         ' Removes the placeholder first tab so that only the hand and auto tabs remain. The
         ' designer's SelectedIndex 0 pointed at it.
-        TabNotVisible.Dispose()
         TabMode.SelectedTab = TabHand
+        TabNotVisible.Dispose()
 
         tbDate.Text = Format(gBaseDate, "dd.MM.yyyy")
 

@@ -46,10 +46,10 @@ Partial Public Class FrmOplataD
         Dim Counter_2 As Integer = 0
         Dim Found, Counter As Integer
 
-        ' Disposing the page takes it out of tabOPLATA_D. This has to happen before tabOPLATA is
-        ' selected, so the hidden page is never shown.
-        TabNotVisible.Dispose()
+        ' Disposing the page takes it out of tabOPLATA_D. tabOPLATA is selected first: under Mono a
+        ' page selected after the selected one is disposed stays hidden.
         tabOPLATA_D.SelectedTab = tabOPLATA
+        TabNotVisible.Dispose()
 
         ' The tuner settings are read again from the ini file each time the form loads, before any
         ' list is filled.

@@ -7,8 +7,8 @@ Public Class FrmOTCHET_RESIDENTS
     Private Sub FrmOTCHET_RESIDENTS_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Removes the placeholder first tab, so the form opens on the client-name tab however the
         ' designer's selected index is set.
-        TabNotVisible.Dispose()
         TabOTCHET.SelectedTab = TabResidents
+        TabNotVisible.Dispose()
         ' --- Группы Клиентов Банка -----
         cmbGroups.Items.Clear()
         DS_Groups.Clear()

@@ -7,8 +7,8 @@ Partial Public Class FrmPS_SALDO
     Handles MyBase.Load
         ' Disposing a TabPage removes it from its TabControl, so this page never appears on the
         ' form.
-        TabNotVisible.Dispose()
         TabList.SelectedTab = TabResidents
+        TabNotVisible.Dispose()
         cmbGroups.Items.Clear()
         DS_Groups.Clear()
         ' The "all" entry is added before the groups are read so it always sits at index 0. Load

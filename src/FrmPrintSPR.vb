@@ -17,9 +17,6 @@ Public Class FrmPrintSPR
 
 
     Private Sub FrmPrintSPR_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' The placeholder first page is removed so the tab strip shows only the page for this
-        ' certificate.
-        TabNotVisible.Dispose()
         Select Case sSender
             Case "SVO"
                 TabList.SelectedTab = TabSVO
@@ -40,6 +37,9 @@ Public Class FrmPrintSPR
                     Me.chkSPD_D_ACCEPT.Checked = False
                 End If
         End Select
+        ' The placeholder first page is removed last, so the tab strip shows only the page for this
+        ' certificate (under Mono a page selected after the selected one is disposed stays hidden).
+        TabNotVisible.Dispose()
     End Sub
 
     Private Sub BtnExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnExit.Click

@@ -36,6 +36,7 @@ Partial Public Class FrmRaspOplataOplata
     ' Load Form
     Private Sub FrmRaspOplataOplata_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Disposing the page also removes it from its tab control.
+        TabControl1.SelectedTab = TabPageAuto
         TabPageNull.Dispose()
 
         ' Show info on oplata

@@ -39,6 +39,7 @@ Partial Public Class FrmRaspOplataSPR_CONFIRM
 
     Private Sub FrmRaspOplataSPR_CONFIRM_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         ' Disposing the page also removes it from its tab control.
+        TabControl1.SelectedTab = TabPageAuto
         TabPageNull.Dispose()
 
         FillFields()

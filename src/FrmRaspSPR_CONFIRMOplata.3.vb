@@ -14,6 +14,7 @@ Partial Public Class FrmRaspSPR_CONFIRMOplata
 
     Private Sub FrmRaspSPR_CONFIRMOplata_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Removes this tab page from the form before any data is loaded.
+        TabControl1.SelectedTab = TabPageAuto
         TabPageNull.Dispose()
         ' Order matters. FillFields sets intTYPE_PD and the document remainder, which the grid
         ' loads use. SetEnblBtns reads the row counts the loads set. The audit check runs last so

@@ -29,8 +29,8 @@ Public Class FrmTunerOplataLoad
         ' The designer makes this the first page, so it would be selected at start. Disposing it
         ' removes the page from the tab strip, and the next line then opens the logical-control
         ' page.
-        TabNotVisible.Dispose()
         TabTuner.SelectedTab = TabControl
+        TabNotVisible.Dispose()
 
        
 

@@ -15,11 +15,11 @@ Public Class FrmTunerPSLoad
             btnSave.Enabled = False
         End If
 
-        ' Disposing these two pages leaves TabAutoFill as the only tab, so it is selected
-        ' explicitly afterwards.
+        ' Disposing these two pages leaves TabAutoFill as the only tab; it is selected first
+        ' (under Mono a page selected after the selected one is disposed stays hidden).
+        TabTuner.SelectedTab = TabAutoFill
         TabNotVisible.Dispose()    'чтобы заголовки основных вкладок отобразились
         TabControl.Dispose()       'как бы в 2 строки
-        TabTuner.SelectedTab = TabAutoFill
         DefValueParam()
         Common.SetLabelsBold(Me)
     End Sub

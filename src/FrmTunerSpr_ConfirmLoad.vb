@@ -18,12 +18,11 @@ Public Class FrmTunerSpr_ConfirmLoad
         If BCCAS.Current.User.IsAUDIT = True Then btnSave.Enabled = False
 
         'вкладка Логический контроль
+        ' Selecting the grid tab before TabNotVisible (index 0) is disposed makes the logical-control
+        ' list the page the user sees first.
+        Me.TabTuner.SelectedTab = TabControl
         TabNotVisible.Dispose()
         TabDouble.Dispose()
-
-        ' Index 0 was TabNotVisible, which has just been disposed. Selecting the grid tab makes
-        ' the logical-control list the page the user sees first.
-        Me.TabTuner.SelectedTab = TabControl
 
         'вкладка Прочее
         TabOther.Dispose()

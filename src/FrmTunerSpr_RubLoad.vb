@@ -13,8 +13,8 @@ Public Class FrmTunerSpr_RubLoad
         If BCCAS.Current.User.IsAUDIT Then
             btnSave.Enabled = False
         End If
-        TabNotVisible.Dispose()
         TabTuner.SelectedTab = TabControl
+        TabNotVisible.Dispose()
 
         DefValueParam()
     End Sub

@@ -11,11 +11,11 @@ Public Class FrmTunerSpr_Val_OprLoad
             btnSave.Enabled = False
         End If
 
-        ' Disposing the page also removes it from TabTuner, so the tab strip starts with the grid
-        ' page that is selected next.
-        TabNotVisible.Dispose()
-
+        ' The grid page is selected first; disposing the page also removes it from TabTuner, so the
+        ' tab strip starts with the grid page.
         TabTuner.SelectedTab = Me.TabControl
+
+        TabNotVisible.Dispose()
 
         Call DefValueParam()
 

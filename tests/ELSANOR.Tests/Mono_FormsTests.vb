@@ -85,4 +85,24 @@ Public Class Mono_FormsTests
         End Try
     End Sub
 
+    ' 2.7 Дата принятия уполномоченным банком в СПД and 2.8 Печать логотипа Банка: the dialog opens on its page, shown with
+    ' its boxes (the placeholder first page is removed after the page is chosen).
+    <Fact>
+    Public Sub TabPageDialogs_OpenOnAShownPage()
+        Dim spdShown, logoShown As Boolean
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers().
+                Answer(Of FrmPrintSPR)(Sub(f) spdShown = f.TabList.SelectedTab Is f.TabSPD AndAlso f.chkSPD_D_ACCEPT.Visible).
+                Answer(Of FrmPrintImage)(Sub(f) logoShown = f.TabList.SelectedTab Is f.TabVBK AndAlso f.chkLOGO_VBK.Visible)
+                Run(main, "MnuPrintSPD_D_ACCEPT_Click")
+                Run(main, "MnuPrintLOGO_Click")
+            End Using
+        Finally
+            CloseMainWindow()
+        End Try
+        Assert.True(spdShown)
+        Assert.True(logoShown)
+    End Sub
+
 End Class
