@@ -304,7 +304,7 @@ Partial Public Class FrmMainNew
             Case btnNSI.Name
                 Call OpenVKApp("NSI", "Нормативно-справочная информация")
             Case btnQuery.Name
-                Call OpenVKApp("QUERY", "Генератор запросов")
+                Call OpenVKApp("Query", "Генератор запросов")
             Case btnJOBS.Name
                 Call OpenVKApp("JOBS_ADMIN", "Настройка заданий для выполнения по расписанию")
         End Select

@@ -685,9 +685,7 @@ Partial Public Class FrmMainNew
 
     ''' Генератор запросов
     Private Sub mnuQuery_Click(sender As Object, e As EventArgs) Handles mnuQuery.Click
-        ' "QUERY" is checked as "Query.exe" in CheckBCCASAppExists. Windows file names ignore
-        ' case, so both refer to the same file.
-        OpenVKApp("QUERY", "Генератор запросов")
+        OpenVKApp("Query", "Генератор запросов")
     End Sub
 
     ''' Формирование заданий

@@ -363,11 +363,11 @@ Partial Public Class FrmImportCSV
     Private Function DefWorkPath(ByVal nameFiledata As String) As String
         DefWorkPath = ""
         Dim data() As String
-        Dim unp() As Char = "\".ToCharArray
+        Dim unp() As Char = "\/".ToCharArray
 
         ' All parts but the last are joined, each followed by a backslash. "C:\in\a.csv" gives
-        ' "C:\in\", and a name with no backslash gives an empty string, so files land in the
-        ' current folder.
+        ' "C:\in\" ("/in/a.csv" gives "\in\"), and a name with no folder gives an empty string, so
+        ' files land in the current folder.
         data = nameFiledata.Split(unp)
 
         For i As Integer = 0 To (UBound(data) - 1)

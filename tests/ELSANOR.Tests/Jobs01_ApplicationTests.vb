@@ -235,21 +235,23 @@ Public Class Jobs01_ApplicationTests
         Assert.Equal("5", between)
     End Sub
 
-    ' 1.6 Файл → Приложения АСВКБ: items of absent applications are disabled; a failed start is reported.
+    ' 1.6 Файл → Приложения АСВКБ: the companion programs lie beside the programme (stubs/Apps), so their items are
+    ' enabled; «Генератор запросов» starts Query.exe with the signed-in user's arguments.
     <Fact>
-    Public Sub CompanionApplications_AbsentOnesAreDisabledAndAFailedStartIsReported()
+    Public Sub CompanionApplications_AreEnabledAndStartedWithTheUsersArguments()
         Dim main = MainWindow()
+        Dim queries = Running("Query.exe")
         Using answers As New ModalAnswers()
             Try
                 Run(main, "CheckBCCASAppExists")
-                Assert.False(main.mnuVK.Enabled)
-                Assert.False(main.mnuNSI.Enabled)
-                Run(main, "mnuNSI_Click")
+                Assert.True({main.mnuVK, main.mnuNSI, main.mnuQuery, main.mnuJobs}.All(Function(m) m.Enabled))
+                Run(main, "mnuQuery_Click")
             Finally
                 CloseMainWindow()
             End Try
-            Assert.Contains(answers.Texts, Function(t) t.Contains("Ошибка при запуске приложения ""Нормативно-справочная информация"""))
+            Assert.Empty(answers.Texts)
         End Using
+        Assert.Equal(BCCAS.Current.User.MakeCommandLineArgs(), String.Join(" ", Started("Query.exe", queries)))
     End Sub
 
     ' 1.8 Файл → Выход asks first; any answer but «Да» leaves the programme running and nothing saved.

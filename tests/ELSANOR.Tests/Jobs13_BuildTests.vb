@@ -1,7 +1,7 @@
 ' Group 13 of notes/jobs.md: the jobs that build files for the Bank of Russia and FTS from lists a database procedure
 ' selects (6406-У, 4927-У, 4498-У, 788-П). The procedure's selection is seeded as the test's own rows; the test checks
 ' what the program's code does with them: the files it writes, their names and contents, its journal rows. Archives
-' need ARJ32.EXE, a Windows program not shipped: those steps end at the program's own message.
+' are packed by the ARJ32.EXE stand-in (stubs/Arj) and read back with Debian's arj.
 Imports System.IO
 Imports System.Reflection
 
@@ -33,8 +33,8 @@ Public Class Jobs13_BuildTests
     End Function
 
     ' 13.17 6406-У → ВБК (контракты), строка 13: the UK the list procedure selects for the period gets its VBK written
-    ' under the 6406-У name, found valid in the protocol and logged as sent; without ARJ32.EXE the programme copies the
-    ' files to the chosen folder under the archive's name and says so. (The credit agreements' item takes the same path.)
+    ' under the 6406-У name, found valid in the protocol, logged as sent and packed with its comment file into the
+    ' day's archive in the chosen folder. (The credit agreements' item takes the same path.)
     <Fact>
     Public Sub VbkLine13_WritesTheSelectedUksVbkAndLogsIt()
         Dim nPs As String = Nothing, psID As Integer
@@ -55,9 +55,7 @@ Public Class Jobs13_BuildTests
                     f.btnReport.PerformClick()
                 End Sub)
                 Run(main, "mnuVBKContract_s10a_Click")
-                Assert.Contains(answers.Texts, Function(t) t.Contains("Всего обработано ВБК : 1") AndAlso t.Contains("Архив с ВБК не сформирован из-за ошибки.") AndAlso
-                                    t.Contains("Сформированные файлы ВБК скопированы в каталог"))
-                Assert.Contains(answers.Texts, Function(t) t.Contains("ARJ32.EXE") AndAlso t.Contains("Архивный файл не сформирован."))
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Всего обработано ВБК : 1") AndAlso t.Contains("включено ВБК : 1"))
             End Using
         Finally
             CloseMainWindow()
@@ -65,7 +63,7 @@ Public Class Jobs13_BuildTests
             Rows(db.ConnectionString(), "VBK_LIST_TO_CB_S8A_DELETE", "@RESIDENT_ID", client, "@PS_ID", psID)
         End Try
         Dim name = "VBK" & nPs.Substring(0, 8) & "_1000_0000_1_1_1000_0000.xml"
-        Dim copied = Path.Combine(folder, "VBK10000000_" & Format(Common.gBaseDate, "yyMMdd"))
+        Dim copied = ArjExtracted(Path.Combine(folder, "VBK10000000_" & Format(Common.gBaseDate, "yyMMdd") & ".arj"))
         Dim xml = File.ReadAllText(Path.Combine(copied, name))
         Assert.Contains("file=""" & name & """", xml)
         Assert.Contains("<Pasport>" & nPs & "</Pasport>", xml)
@@ -78,8 +76,8 @@ Public Class Jobs13_BuildTests
     End Sub
 
     ' 13.18 6406-У → ВБК (контракты), строка 141: the UK closed in the interval that the list procedure selects is listed;
-    ' its VBK is written, found valid in the protocol and logged with the archive's number of the day; without
-    ' ARJ32.EXE no archive is made. (The credit agreements' item takes the same path.)
+    ' its VBK is written, found valid in the protocol, logged with the archive's number of the day and packed into
+    ' that archive. (The credit agreements' item takes the same path.)
     <Fact>
     Public Sub VbkLine141_WritesTheClosedUksVbkAndLogsIt()
         Dim nPs As String = Nothing, psID As Integer
@@ -89,7 +87,7 @@ Public Class Jobs13_BuildTests
              "@D_PS", New Date(2024, 2, 1), "@D_CLOSE", closed, "@O_CLOSE", "6.1.1", "@ARJ_NPP", 3)
         Dim protocols = NewFolder()
         Dim listed As New List(Of String)
-        Dim written As String = Nothing
+        Dim written As String = Nothing, archive As String = Nothing
         Dim main = MainWindow()
         Dim kept = {Common.gPathProtokol, Common.gPathCentralBank}
         Common.gPathProtokol = protocols
@@ -103,7 +101,8 @@ Public Class Jobs13_BuildTests
                 End Sub)
                 Run(main, "mnuVBKContract_s102_Click")
                 Assert.Contains(answers.Texts, Function(t) t.Contains("Всего обработано Ведомостей банковского контроля : 1") AndAlso
-                                    t.Contains("Архив с Ведомостями банковского контроля не сформирован из-за ошибки."))
+                                    t.Contains("В архив включено Ведомостей банковского контроля : 1"))
+                archive = answers.Texts.Select(Function(t) Text.RegularExpressions.Regex.Match(t, "Сформирован архив (\S+)").Groups(1).Value).First(Function(a) a <> "")
             End Using
         Finally
             CloseMainWindow()
@@ -114,6 +113,8 @@ Public Class Jobs13_BuildTests
         Assert.Contains(nPs, listed)
         Dim name = "VBK" & nPs.Substring(0, 8) & "_1000_0000_1_1_1000_0000.xml"
         Assert.Contains("<Pasport>" & nPs & "</Pasport>", File.ReadAllText(Path.Combine(written, name)))
+        Assert.EndsWith("ZVBK10000000_" & Format(Common.gBaseDate, "yyMMdd") & "_03.arj", archive)
+        Assert.Contains(name, ArjListing(archive))
         Dim protocol = File.ReadAllText(Path.Combine(protocols, "ZVBK" & Format(Common.gBaseDate, "yyyyMMdd") & "_03.TXT"), Text.Encoding.Default)
         Assert.Contains(nPs & "   " & name & "  Соответствует", protocol)
         Dim logged = Rows(db.ConnectionString(), "SEND_LOG_VBK_4212U_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CInt(r("PS_ID")) = psID)
@@ -121,8 +122,8 @@ Public Class Jobs13_BuildTests
     End Sub
 
     ' 13.19 4927-У (скрыт) → ВБК (контракты), пункт 14: for the last decade of March 2021 the UK the list procedure selects
-    ' gets its VBK under the 4927-У name, found valid in the protocol and logged as sent (report type 0); without
-    ' ARJ32.EXE no archive is made. (The credit agreements' item takes the same path.)
+    ' gets its VBK under the 4927-У name, found valid in the protocol, logged as sent (report type 0) and packed into the
+    ' day's archive in the chosen folder. (The credit agreements' item takes the same path.)
     <Fact>
     Public Sub VbkPoint14_WritesTheSelectedUksVbkAndLogsIt()
         Dim nPs As String = Nothing, psID As Integer
@@ -144,7 +145,7 @@ Public Class Jobs13_BuildTests
                 End Sub)
                 Run(main, "mnuVBKContract_s8A_Click")
                 Assert.Contains(answers.Texts, Function(t) t.Contains("Всего обработано Ведомостей банковского контроля : 1") AndAlso
-                                    t.Contains("- без ошибок : 1") AndAlso t.Contains("Архив с Ведомостями банковского контроля не сформирован из-за ошибки."))
+                                    t.Contains("- без ошибок : 1") AndAlso t.Contains("включено Ведомостей банковского контроля : 1"))
             End Using
         Finally
             CloseMainWindow()
@@ -155,14 +156,14 @@ Public Class Jobs13_BuildTests
         Dim protocol = File.ReadAllText(Path.Combine(protocols, "VBK" & Format(Common.gBaseDate, "yyyyMMdd") & ".txt"), Text.Encoding.Default)
         Assert.Contains("3 декада март 2021 г.", protocol)
         Assert.Contains(nPs & "   " & name & "  Соответствует", protocol)
-        Assert.Empty(Directory.GetFiles(folder))
+        Assert.Contains(name, ArjListing(Path.Combine(folder, "VBK10000000_" & Format(Common.gBaseDate, "yyMMdd") & ".arj")))
         Dim logged = Rows(db.ConnectionString(), "SEND_LOG_VBK_4212U_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CInt(r("PS_ID")) = psID)
         Assert.Equal({0, 0, 2021, 3, 3}, {CInt(logged("REPORT_TYPE")), CInt(logged("VBK_TYPE")), CInt(logged("YEAR")), CInt(logged("MONTH")), CInt(logged("DEKADE"))})
     End Sub
 
     ' 13.19 4927-У (скрыт) → Формирование транспортного файла, строка 124: the folder's VBK archives of this bank are listed
-    ' (another bank's not); the heading file names the chosen archive and the report date; packing needs ARJ32.EXE,
-    ' which the programme reports missing.
+    ' (another bank's not); the heading file names the chosen archive and the report date; both are packed into
+    ' TRANSFER.ARJ in the target folder.
     <Fact>
     Public Sub TransportFile_ListsTheBanksArchivesAndWritesTheHeading()
         ReadBCCASSET()
@@ -184,12 +185,15 @@ Public Class Jobs13_BuildTests
                     f.btnCreateArch.PerformClick()
                 End Sub)
                 Run(main, "mnuVBKTransportArch_Click")
-                Assert.Contains(answers.Texts, Function(t) t.Contains("ARJ32.EXE") AndAlso t.Contains("Архивный файл не сформирован."))
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Транспортный файл TRANSFER.ARJ успешно сформирован"))
             End Using
         Finally
             CloseMainWindow()
         End Try
         Assert.Equal({own}, listed)
+        Dim packed = ArjListing(Directory.GetFiles(target).Single(Function(f) Path.GetFileName(f).ToUpper() = "TRANSFER.ARJ"))
+        Assert.Contains(own, packed)
+        Assert.DoesNotContain("ZVBK20000000", packed)
         Dim heading = XDocument.Load(Path.Combine(archives, "заголовок.xml"))
         Dim data = heading.Root.Element("Сведения").Element("Данные")
         Assert.Equal("VBKClose", CStr(heading.Root.Element("Сведения").Attribute("Код")))
@@ -304,7 +308,7 @@ Public Class Jobs13_BuildTests
 
     ' 13.23 4498-У → Формирование ЭВБК и архивных файлов: for the decade's violation of 173-ФЗ art. 19 on a contract, the
     ' electronic VBK of the UK is written under its name and listed for the archive, which is named for the period as the
-    ' first of the day; the archive needs ARJ32.EXE, which the programme reports missing, registering no archive.
+    ' first of the day; the VBK is packed into that archive in the archive folder, which is registered.
     <Fact>
     Public Sub ElectronicVbk_WritesTheViolatingUksVbk()
         Dim nPs As String = Nothing, psID As Integer
@@ -337,7 +341,7 @@ Public Class Jobs13_BuildTests
                 End Sub)
                 Run(main, "mnu4498U_MakeVBK_Click")
                 Assert.Contains(answers.Texts, Function(t) t.Contains("- обработано c ошибками    :   0"))
-                Assert.Contains(answers.Texts, Function(t) t.Contains("Не найден файл") AndAlso t.Contains("ARJ32.EXE"))
+                Assert.Contains(answers.Texts, Function(t) t.Contains(archive & vbCrLf & "успешно сформирован."))
             End Using
         Finally
             CloseMainWindow()
@@ -350,13 +354,13 @@ Public Class Jobs13_BuildTests
         Assert.Contains("<Pasport>" & nPs & "</Pasport>", xml)
         Assert.Contains(nPs, listed)
         Assert.Equal("ARHVBK250601_1000_0000_" & Format(Common.gBaseDate, "yyyyMMdd") & "_001.arj", archive)
-        Assert.Empty(Directory.GetFiles(archives))
-        Assert.Equal(before, Rows(db.ConnectionString(), "U4498_ARHVBK_SELECT").Rows.Count)
+        Assert.Contains(name, ArjListing(Path.Combine(archives, archive)))
+        Assert.Equal(before + 1, Rows(db.ConnectionString(), "U4498_ARHVBK_SELECT").Rows.Count)
     End Sub
 
     ' 13.24 4498-У → Формирование ЭСПД и архивных файлов: the decade's violation with its certificate (СПД) is listed; its
     ' electronic copy is made from the certificate's print, kept and matched to the violation; the ЭСПД is written under
-    ' its name into the day's folder; the archive needs ARJ32.EXE, which the programme reports missing.
+    ' its name into the day's folder and packed into the day's first archive in the archive folder.
     <Fact>
     Public Sub Espd_MakesTheCopyAndWritesTheEspd()
         Dim nPs As String = Nothing, psID As Integer
@@ -388,7 +392,7 @@ Public Class Jobs13_BuildTests
                 answers.Yes = True
                 Run(main, "mnu4498U_MakeESPD_Click")
                 Assert.Contains(answers.Texts, Function(t) t.Contains("Формирование электронных копий и сопоставление с ними документов выполнено."))
-                Assert.Contains(answers.Texts, Function(t) t.Contains("Не найден файл") AndAlso t.Contains("ARJ32.EXE"))
+                Assert.Contains(answers.Texts, Function(t) t.Contains("ARHSPD250701_1000_0000_" & Format(Common.gBaseDate, "yyyyMMdd") & "_001.arj") AndAlso t.Contains("успешно сформирован"))
             End Using
         Finally
             CloseMainWindow()
@@ -403,21 +407,23 @@ Public Class Jobs13_BuildTests
         Dim written = Path.Combine(espd, Format(Date.Now, "dd.MM.yyyy"), name)
         Assert.Equal(CType(copy("PIC"), Byte()).Take(CInt(New FileInfo(written).Length)).ToArray(), File.ReadAllBytes(written))
         Assert.StartsWith("%PDF", Text.Encoding.ASCII.GetString(File.ReadAllBytes(written), 0, 4))
-        Assert.Empty(Directory.GetFiles(archives))
+        Assert.Contains(name, ArjListing(Path.Combine(archives, "ARHSPD250701_1000_0000_" & Format(Common.gBaseDate, "yyyyMMdd") & "_001.arj")))
     End Sub
 
     ' 13.25 4498-У → Формирование ЭС и архивных файлов: the message about the decade's violations that the database composes
-    ' and registers with its archive is written under its name into the day's folder, declared utf-8; the archive needs
-    ' ARJ32.EXE, which the programme reports missing, and it takes the archive it registered off the journal.
+    ' and registers with its archive is written under its name into the day's folder, declared utf-8, and packed into
+    ' the registered archive in the archive folder. The protocol after it reads what the database computes for the
+    ' archive (its date, the performer, the violation counts), which the database stand-in does not answer: it ends
+    ' in an InvalidCastException in MakeProtocol.
     <Fact>
-    Public Sub ViolationsMessage_WritesTheMessageAndDropsTheUnmadeArchive()
+    Public Sub ViolationsMessage_WritesTheMessageAndPacksItIntoTheArchive()
         ReadBCCASSET()
         Dim messages = NewFolder(), archives = NewFolder(), protocols = NewFolder()
         Dim bank = "Банк " & Guid.NewGuid().ToString("N").Substring(0, 6)
         Dim day = Common.gBaseDate.Date
         Dim osName = "OS" & New Random().Next(100000, 999999) & ".xml"
         ' What U4498_ARHOS_MAKE_ARH_AND_ONE_OS registers and composes for the last decade of August 2025 and this performer.
-        Dim arjID = Insert(db.ConnectionString(), "U4498_ARHOS_INSERT", "@ARJ_ID", "@YEAR", "2025", "@MONTH", "08", "@DECADE", 3,
+        Dim arjID = Insert(db.ConnectionString(), "U4498_ARHOS_INSERT", "@ARJ_ID", "@YEAR", 2025, "@MONTH", 8, "@DECADE", 3,
                            "@DATE_F", day, "@DATE_O", day, "@ARJ_FILEPATH", archives, "@OS_PATH", messages & "\" & Format(Date.Now, "dd.MM.yyyy"),
                            "@BANK_NAME", bank, "@DOLGNOST", "Специалист", "@FIO_F", "Иванов", "@FIO_I", "Иван", "@FIO_O", "", "@TELEFON", "100-00-00", "@EMAIL", "",
                            "@NUM_ARJ", 1, "@ARJ_FILENAME", "AO1000_0000_20250831_001.ARJ", "@OS_FILENAME", osName,
@@ -425,8 +431,9 @@ Public Class Jobs13_BuildTests
         Dim main = MainWindow()
         Dim kept = Common.gPathProtokol
         Common.gPathProtokol = protocols
+        Dim failure As Exception
         Try
-            Using answers = New ModalAnswers().Answer(Of Frm4498U_ES)(
+            Dim answers = New ModalAnswers().Answer(Of Frm4498U_ES)(
                 Sub(f)
                     f.cmbYear.SelectedItem = "2025"
                     f.cmbMonth.SelectedIndex = 7
@@ -439,9 +446,8 @@ Public Class Jobs13_BuildTests
                     f.tbTEL.Text = "100-00-00" : f.tbEMAIL.Text = ""
                     f.btnCreateArchive.PerformClick()
                 End Sub)
-                Run(main, "Mnu4498U_MakeES_Click")
-                Assert.Contains(answers.Texts, Function(t) t.Contains("ARJ32.EXE") AndAlso t.Contains("Архивный файл не сформирован."))
-            End Using
+            Run(main, "Mnu4498U_MakeES_Click")
+            failure = Record.Exception(AddressOf answers.Dispose)
         Finally
             CloseMainWindow()
             Common.gPathProtokol = kept
@@ -449,8 +455,10 @@ Public Class Jobs13_BuildTests
         Dim message = XDocument.Load(Path.Combine(messages, Format(Date.Now, "dd.MM.yyyy"), osName))
         Assert.Equal("utf-8", message.Declaration.Encoding)
         Assert.Equal("840", CStr(message.Root.Element("Нарушение").Attribute("КодВал")))
-        Assert.Empty(Directory.GetFiles(archives))
-        Assert.DoesNotContain(Rows(db.ConnectionString(), "U4498_ARHOS_SELECT").Rows.Cast(Of DataRow), Function(r) CInt(r("ARJ_ID")) = arjID)
+        Assert.IsType(Of InvalidCastException)(failure.InnerException)
+        Assert.Contains("Frm4498U_ES.MakeProtocol", failure.InnerException.StackTrace)
+        Assert.Contains(osName, ArjListing(Path.Combine(archives, "AO1000_0000_20250831_001.ARJ")))
+        Assert.Contains(Rows(db.ConnectionString(), "U4498_ARHOS_SELECT").Rows.Cast(Of DataRow), Function(r) CInt(r("ARJ_ID")) = arjID)
     End Sub
 
     ' 11.2 Форма 0409665 → «Подробности расчёта»: the lines of the report the database lists are offered; for a line of

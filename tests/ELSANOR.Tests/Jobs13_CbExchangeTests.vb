@@ -254,11 +254,11 @@ Public Class Jobs13_CbExchangeTests
         Assert.Contains(name, File.ReadAllText(Directory.GetFiles(protocols, "ECVT*.txt").Single(), Text.Encoding.Default))
     End Sub
 
-    ' 13.2 4512-У → ЭСВТ → Формирование архивных файлов: the signed messages are listed; without the archiver ARJ32.EXE
-    ' (a Windows program, not shipped) the programme says where it looked and registers no archive. (13.6, 13.10,
-    ' 13.14 and the 788-П archives 13.30, 13.34 take the same path.)
+    ' 13.2 4512-У → ЭСВТ → Формирование архивных файлов: the signed messages are listed and packed into the day's
+    ' archive in the archive folder. Registering it reads FILE_ID from U4512_ESVT_INSERT's answer, which the database
+    ' stand-in does not give: the programme reports the header not added and writes no details of it.
     <Fact>
-    Public Sub EsvtArchive_WithoutTheArchiverIsNotMade()
+    Public Sub EsvtArchive_PacksTheMessages()
         Dim nPs = (New Random().Next(10000000, 99999999)).ToString() & "/1000/0000/1/1"
         Dim messages = NewFolder(), archives = NewFolder(), protocols = NewFolder()
         ReadBCCASSET()
@@ -283,8 +283,7 @@ Public Class Jobs13_CbExchangeTests
                 End Sub)
                 answers.Yes = True
                 Run(main, "mnuESVT_Arj_Click")
-                Assert.Contains(answers.Texts, Function(t) t.Contains("Не найден файл") AndAlso t.Contains("ARJ32.EXE"))
-                Assert.Contains(answers.Texts, Function(t) t.Contains("Архивный файл не сформирован."))
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Ошибка при добавлении заголовка архивного файла.") AndAlso t.Contains("FILE_ID"))
             End Using
         Finally
             CloseMainWindow()
@@ -293,8 +292,8 @@ Public Class Jobs13_CbExchangeTests
             Common.gPathProtokol = kept(2)
         End Try
         Assert.Equal({Path.GetFileName(message)}, listed)
-        Assert.Empty(Directory.GetFiles(archives))
-        Assert.Equal(before, Rows(db.ConnectionString(), "U4512_ESVT_SELECT").Rows.Count)
+        Assert.Contains(Path.GetFileName(message), ArjListing(Directory.GetFiles(archives).Single()))
+        Assert.Equal(before + 1, Rows(db.ConnectionString(), "U4512_ESVT_SELECT").Rows.Count)
     End Sub
 
     ' 13.21 4498-У → Выявление нарушений: detection for the chosen period is run and its violations listed, those of

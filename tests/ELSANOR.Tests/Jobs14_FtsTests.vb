@@ -578,11 +578,10 @@ Public Class Jobs14_FtsTests
         Assert.True(File.Exists(Path.Combine(uvDir, Date.Today.ToString("dd.MM.yyyy"), notice)))
     End Sub
 
-    ' 14.2 Формирование архивных файлов (1459-П): the receipts of the folder are listed and chosen; the archiver
-    ' (ARJ32.EXE, a Windows program) is not shipped, so building stops at the program's own message and no archive is
-    ' registered.
+    ' 14.2 Формирование архивных файлов (1459-П): the receipts of the folder are listed and chosen, packed by the
+    ' archiver (ARJ32.EXE, stubs/Arj) into a real ARJ archive in the archive folder, and the archive is registered.
     <Fact>
-    Public Sub GtdArchives_StopAtTheMissingArchiver()
+    Public Sub GtdArchives_PackTheReceiptsIntoAnArjArchive()
         ReadBCCASSET()
         Dim kvitDir = NewFolder("kvitka_"), arjDir = NewFolder("arj_")
         Dim receipt = "ET10702070_010324_0012345_B_1000_0000_24" & (Date.Now.Ticks Mod 9000000000L + 1000000000L).ToString() & ".xml"
@@ -605,8 +604,7 @@ Public Class Jobs14_FtsTests
                     f.btnMakeFile.PerformClick()
                 End Sub)
                 Run(main, "MnuGTD_ARJ_Click")
-                Assert.Contains(answers.Texts, Function(t) t.Contains("ARJ32.EXE"))
-                Assert.Contains(answers.Texts, Function(t) t.Contains("Архивный файл не сформирован."))
+                Assert.Contains(answers.Texts, Function(t) t.Contains("успешно сформирован"))
             End Using
         Finally
             CloseMainWindow()
@@ -614,14 +612,17 @@ Public Class Jobs14_FtsTests
             Common.gPathToFTS_1459PP_ARJ_KVIT = kept(1)
         End Try
         Assert.Contains(receipt, listed)
-        Assert.Empty(Directory.GetFiles(arjDir))
-        Assert.Equal(before, Rows(db.ConnectionString(), "GTD_ARJ_BANK_SELECT").Rows.Count)
+        Dim archive = Directory.GetFiles(arjDir).Single()
+        Assert.StartsWith("KESDT_", Path.GetFileName(archive))
+        Assert.Contains(receipt, ArjListing(archive))
+        Assert.Equal(before + 1, Rows(db.ConnectionString(), "GTD_ARJ_BANK_SELECT").Rows.Count)
     End Sub
 
-    ' 14.12 211-П: Формирование архивных файлов: the signed queries of the folder are listed and chosen; the archiver
-    ' (ARJ32.EXE) is not shipped, so packing fails and the archive registered for it is withdrawn again.
+    ' 14.12 211-П: Формирование архивных файлов: the signed queries of the folder are listed and chosen, packed into an
+    ' archive in the archive folder (its name is the one the database gives the registered archive) and the query is
+    ' marked with that archive.
     <Fact>
-    Public Sub FnsArchives_WithdrawTheArchiveWhenPackingFails()
+    Public Sub FnsArchives_PackTheChosenQueries()
         ReadBCCASSET()
         Dim kaDir = NewFolder("ka211_"), arjDir = NewFolder("arj211_")
         Dim esId = Insert(db.ConnectionString(), "PR211_INSERT", "@ES_ID", "@ES_YEAR", "2024", "@ES_D_CREATE", #2/1/2024#)
@@ -644,8 +645,7 @@ Public Class Jobs14_FtsTests
                     f.btnMakeFile.PerformClick()
                 End Sub)
                 Run(main, "mnu211Pr_ARJ_Click")
-                Assert.Contains(answers.Texts, Function(t) t.Contains("ARJ32.EXE"))
-                Assert.Contains(answers.Texts, Function(t) t.Contains("Архивный файл не сформирован."))
+                Assert.Contains(answers.Texts, Function(t) t.Contains("успешно сформирован"))
             End Using
         Finally
             CloseMainWindow()
@@ -653,15 +653,16 @@ Public Class Jobs14_FtsTests
             Common.gPathToFNS211PR_KA_Secret = kept(1)
         End Try
         Assert.Equal({query & ".txt"}, listed.ToArray())
-        Assert.Equal(before, Rows(db.ConnectionString(), "PR211_ARJ_SELECT").Rows.Count)
-        Assert.Equal("", Rows(db.ConnectionString(), "PR211_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("ES_ID").ToString() = CStr(esId))("ARJ_ID").ToString())
+        Assert.Contains(query & ".txt", ArjListing(Directory.GetFiles(arjDir).Single()))
+        Assert.Equal(before + 1, Rows(db.ConnectionString(), "PR211_ARJ_SELECT").Rows.Count)
+        Assert.NotEqual("", Rows(db.ConnectionString(), "PR211_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("ES_ID").ToString() = CStr(esId))("ARJ_ID").ToString())
     End Sub
 
     ' 14.16 172-У: Формирование архивных файлов: the signed messages of the folder are listed with their signatures;
-    ' the archiver (ARJ32.EXE) is not shipped, so building stops at the program's own message and nothing is
+    ' a message of a UK the bank does not keep stops the building at the program's own message and nothing is
     ' registered.
     <Fact>
-    Public Sub GasArchives_StopAtTheMissingArchiver()
+    Public Sub GasArchives_StopAtAnUnknownUk()
         ReadBCCASSET()
         Dim kaDir = NewFolder("ka172_"), arjDir = NewFolder("arj172_"), protocols = NewFolder("prot_")
         Dim message = "VBK2406" & (Date.Now.Ticks Mod 9000 + 1000) & "_1000_0000_1_1_1000_0000.xml"
@@ -683,7 +684,7 @@ Public Class Jobs14_FtsTests
                 End Sub)
                 Run(main, "mnu172U_ES_Arj_Click")
                 Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("УКЭП"))
-                Assert.Contains(answers.Texts, Function(t) t.Contains("ARJ32.EXE"))
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Не найден УК " & message.Substring(3, 8) & "/1000/0000/1/1"))
                 Assert.Contains(answers.Texts, Function(t) t.Contains("Архивный файл не сформирован."))
             End Using
         Finally

@@ -167,7 +167,7 @@ Public Class Jobs16_AcceptUkTests
 
     ' 16.9 Request of a VBK from the Bank of Russia: the fields filled from the client's VBK XML, with the bank's
     ' operator, make a request file in the request folder naming the UK, its counterparty and its deregistration;
-    ' «Архивные файлы» lists that request for packing, and packing stops at the missing archiver ARJ32.EXE.
+    ' «Архивные файлы» lists that request and packs it, chosen, into an archive in the archive folder.
     <Fact>
     Public Sub VbkRequest_FilledFromTheClientsVbkIsWrittenToTheRequestFolder()
         Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "vbkreq_" & Guid.NewGuid().ToString("N"))
@@ -201,15 +201,16 @@ Public Class Jobs16_AcceptUkTests
                 answers.Answer(Of FrmVBKRequestArch)(
                     Sub(a)
                         Assert.Equal({"26020001/2222/0000/1/1"}, DirectCast(GetType(FrmVBKRequestArch).GetField("DT_Files", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(a), DataTable).Rows.Cast(Of DataRow).Select(Function(r) r("N_PS")).ToArray())
+                        a.gridZAPROS.ChooseAllRows(True)
                         Run(a, "btnArch_Click")
                     End Sub)
                 Run(main, "mnuAcceptUKRequest_Click")
                 Assert.Contains(answers.Texts, Function(t) t.Contains("Данные запроса заполнены."))
                 Assert.Contains(answers.Texts, Function(t) t.Contains("сформирован файл запроса"))
-                Assert.True(answers.Texts.Any(Function(t) t.Contains("не найден файл ARJ32.EXE")), String.Join(" | ", answers.Texts))
             End Using
-            Assert.Equal(2, IO.Directory.GetFiles(folder).Length)
             Dim request = XDocument.Load(IO.Directory.GetFiles(folder, "UKVBK26020001_2222_0000_1_1_*.xml").Single()).Root
+            Dim archive = IO.Directory.GetFiles(folder).Single(Function(f) IO.Path.GetExtension(f).ToUpper() = ".ARJ")
+            Assert.Contains("UKVBK26020001_2222_0000_1_1_", ArjListing(archive))
             Assert.Equal("26020001/2222/0000/1/1", request.Element("Pasport").Value)
             Assert.Equal("7701234567/770101001", request.Element("Inn0").Value)
             Assert.Equal("Siemens AG", request.Element("Table1").Element("Rec").Element("Firm_Name").Value)

@@ -13,7 +13,7 @@ Public Class Jobs16_DistributionTests
 
     ' 16.1 Mass conversion of PS to the 181-И form (the signed-in user has network number 000): the bank's open PS
     ' still in the 138-И form are counted, converted after the user's OK and listed in PS_CONVERT.TXT in the protocol
-    ' folder; a closed PS keeps its form. Notepad, which would show the protocol, is not on this machine.
+    ' folder, which the notepad stand-in (stubs/Notepad) is started with; a closed PS keeps its form.
     <Fact>
     Public Sub MassConversionToUk_ConvertsTheOpenPsAndListsThemInTheProtocol()
         Dim name = "ООО «Приведение " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
@@ -33,14 +33,14 @@ Public Class Jobs16_DistributionTests
         Dim main = MainWindow()
         gPathProtokol = folder
         Try
+            Dim notepads = Running("notepad.exe")
             Using answers = New ModalAnswers() With {.Yes = True}
                 Run(main, "mnuPS_to_UK_Convert_Click")
-                Assert.True(answers.Texts.Count = 3, String.Join(" | ", answers.Texts))
+                Assert.True(answers.Texts.Count = 2, String.Join(" | ", answers.Texts))
                 Assert.Contains("ПС для приведения к форме Инструкции Банка России № 181-И", answers.Texts(0))
                 Assert.Contains("Массовое приведение ПС к форме Инструкции Банка России № 181-И выполнено", answers.Texts(1))
-                Assert.Contains("FileNotFoundException", answers.Texts(2))
-                Assert.Contains("Interaction.Shell", answers.Texts(2))
             End Using
+            Assert.Equal({folder & "\PS_CONVERT.TXT"}, Started("notepad.exe", notepads))
             Assert.Equal("2", CStr(Rows(db.ConnectionString(), "UK_SELECT", "@PS_ID", open).Rows(0)("PRIZ_138")))
             Assert.Equal("1", CStr(Rows(db.ConnectionString(), "UK_SELECT", "@PS_ID", closed).Rows(0)("PRIZ_138")))
             Dim listed = File.ReadAllLines(Path.Combine(folder, "PS_CONVERT.TXT"), Text.Encoding.Default)

@@ -119,8 +119,8 @@ Public Class Jobs16_ServiceMoreTests
             IO.File.WriteAllText(IO.Path.Combine(folder, "RESIDENT.D"), String.Join("#", fields) & vbCrLf, Text.Encoding.GetEncoding(If(gCSVFormatFile = "Windows", 1251, 866)))
             Using answers = New ModalAnswers().Answer(Of FrmImportCSV)(
                 Sub(f)
-                    ' The file as the file dialog gives it, in the program's own form of path.
-                    f.TBoxFileName.Text = folder & "\RESIDENT.D"
+                    ' The file as the file dialog gives it here.
+                    f.TBoxFileName.Text = IO.Path.Combine(folder, "RESIDENT.D")
                     f.OFD.FileName = f.TBoxFileName.Text
                     Run(f, "BtnRun_Click")
                 End Sub)

@@ -1,0 +1,17 @@
+' Stands in for the platform's companion programs that the main window starts from its «Приложения»
+' menu and toolbar (FrmMainNew.3.vb OpenVKApp): VK.exe, VK_138.exe, NSI.exe, Query.exe and
+' JOBS_ADMIN.exe, each a copy of this one program beside ELSANOR.exe. It starts and shows which program
+' it stands for (the name it was started under) and the command line it was given (the signed-in user's
+' arguments), and ends when its window is closed.
+Module CompanionApp
+
+    Sub Main()
+        Dim args = Environment.GetCommandLineArgs()
+        Dim name = Path.GetFileNameWithoutExtension(args(0))
+        Dim window As New Form With {.Text = name, .Width = 600, .Height = 200}
+        window.Controls.Add(New TextBox With {.Multiline = True, .ReadOnly = True, .Dock = DockStyle.Fill,
+                                             .Text = name & vbCrLf & String.Join(" ", args.Skip(1))})
+        Application.Run(window)
+    End Sub
+
+End Module
