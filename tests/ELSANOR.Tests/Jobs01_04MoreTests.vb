@@ -11,7 +11,7 @@ Public Class Jobs01_04MoreTests
     End Sub
 
     Private Function Client(name As String) As Integer
-        Return Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@TYPE", "U")
+        Return Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@TYPE", "U")
     End Function
 
     ''' <summary>The main window shown with the clients' register open on that client.</summary>
@@ -32,7 +32,7 @@ Public Class Jobs01_04MoreTests
     <Fact>
     Public Sub GlobalSearch_FindsAClientByInnAndOpensIt()
         Dim inn = "78" & New Random().Next(10000000, 99999999)
-        Dim found = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@TYPE", "U", "@NAMER", "ООО «Найденный»", "@NAMER_FOR_LIST", "ООО «Найденный»", "@INN", inn)
+        Dim found = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@TYPE", "U", "@NAMER", "ООО «Найденный»", "@INN", inn)
         Client("ООО «Другой»")
         Dim main = MainWindow()
         Try
@@ -177,7 +177,7 @@ Public Class Jobs01_04MoreTests
     <Fact>
     Public Sub ClientCard_CopiesRequisitesIntoOpenUK()
         Dim inn = "79" & New Random().Next(10000000, 99999999)
-        Dim id = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Реквизиты»", "@NAMER_FOR_LIST", "ООО «Реквизиты»",
+        Dim id = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Реквизиты»",
                         "@TYPE", "U", "@PR_REZ", "R", "@INN", inn, "@DGREG", New Date(2000, 1, 10))
         Dim onRegister = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", id, "@N_PS", "1", "@INN", "0000000000")
         Dim closed = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", id, "@N_PS", "2", "@INN", "0000000000", "@D_CLOSE", New Date(2024, 1, 1))
@@ -252,8 +252,7 @@ Public Class Jobs01_04MoreTests
     Public Sub GridLayout_HidesAColumnInTheUserLayout()
         ReadBCCASSET()
         Using jobs As New DocumentJobs(db)
-            jobs.Insert("DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", jobs.ResidentID, "@DOG_NPP", 1, "@LAST_DOG_NPP", 1, "@IS_CONTRACT", 1,
-                        "@VID_KONTR", "1", "@N_KONTR", "К-48", "@D_KONTR", New Date(2024, 1, 10), "@KVALK", "840", "@SUMK", 1000D)
+            jobs.AddContract("К-48")
             Dim register = jobs.Open(Of FrmMDI_DOGOVOR)(MDI.MDIForm.Dogovor)
             Dim hidden As String = Nothing, widthAfter As Integer = -1, restored As Integer = -1
             Using answers = New ModalAnswers().

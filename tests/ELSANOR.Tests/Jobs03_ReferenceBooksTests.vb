@@ -13,7 +13,7 @@ Public Class Jobs03_ReferenceBooksTests
 
     ''' <summary>A client of the bank, made current the way the main window selects it.</summary>
     Private Function CurrentClient(main As FrmMainNew, name As String) As Integer
-        Dim id = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@TYPE", "U")
+        Dim id = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@TYPE", "U")
         FrmMDI_RESIDENTS.RefreshResidents(RowSelect.Down, id)
         MDI.SelectDocument(MDI.MDIForm.Residents)
         Assert.Equal(id, MDI.CurrentID.RESIDENT_ID)
