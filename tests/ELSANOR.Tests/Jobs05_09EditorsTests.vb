@@ -223,11 +223,8 @@ Public Class Jobs05_09EditorsTests
         End Using
     End Sub
 
-    ''' <summary>A document of certificate 5 under the UK (181-И), as FrmSPR_CONFIRMD_181I saves it.</summary>
     Private Shared Function Document(jobs As DocumentJobs, ps As Integer) As Integer
-        Return jobs.Insert("SPR_CONFIRM_INSERT", "@PD_ID", "@RESIDENT_ID", jobs.ResidentID, "@SPR_ID", 5, "@PS_ID", ps, "@PRIZ_138", "2",
-                           "@NPP", 1, "@D_PRED", New Date(2024, 5, 2), "@N_GTD", "А-1", "@D_DOC", New Date(2024, 5, 1), "@KODD", "02_3",
-                           "@KODS", "276", "@PRIZ_POST", "1", "@VALP", "840", "@SUMP", 70D, "@VALK", "840", "@SUMK", 70D)
+        Return jobs.AddDocument(ps, "А-1", "70")
     End Function
 
     <Fact>
@@ -250,7 +247,7 @@ Public Class Jobs05_09EditorsTests
             End Using
             Assert.Equal("2", npp)
             Dim added = jobs.Rows("SPR_CONFIRM_SELECT_PD_181I", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single(Function(r) CInt(r("PD_ID")) <> first)
-            Assert.Equal(5, CInt(added("SPR_ID")))
+            Assert.Equal(CInt(jobs.Rows("SPR_CONFIRM_SELECT_BY_ID", "@PD_ID", first).Rows(0)("SPR_ID")), CInt(added("SPR_ID")))
             Assert.Equal(2, CInt(added("NPP")))
             Assert.Equal("А-2", CStr(added("N_GTD")))
             Assert.Equal(80D, CDec(added("SUMP")))
@@ -559,12 +556,8 @@ Public Class Jobs05_09EditorsTests
         End Using
     End Sub
 
-    ''' <summary>An operation of certificate 7 (form 181-И), as FrmSPR_VAL_OPRD_181I saves it.</summary>
     Private Shared Function Operation(jobs As DocumentJobs) As Integer
-        Return jobs.Insert("SPR_VAL_OPR_INSERT", "@VO_ID", "@RESIDENT_ID", jobs.ResidentID, "@SPR_ID", 7, "@PRIZ_138", "2", "@NPP", 1,
-                           "@D_PRED", New Date(2024, 4, 2), "@N_UVED", "15", "@D_UVED", New Date(2024, 4, 1), "@D_SPR", New Date(2024, 4, 1),
-                           "@DIRECTION", "1", "@KODOP", "10100", "@VALP", "840", "@SUMP", 10D, "@VALK", "840", "@SUMK", 10D,
-                           "@N_DOG", "К-7", "@D_DOG", New Date(2024, 1, 10), "@PR_PRED_DOC", 4)
+        Return jobs.AddOperation("15", "10")
     End Function
 
     ''' <summary>The operation's fields as the user types them in the card (181-И).</summary>
@@ -603,7 +596,7 @@ Public Class Jobs05_09EditorsTests
             End Using
             Assert.Equal("2", npp)
             Dim added = jobs.Rows("SPR_VAL_OPR_SELECT_VO", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single(Function(r) CInt(r("VO_ID")) <> first)
-            Assert.Equal(7, CInt(added("SPR_ID")))
+            Assert.Equal(CInt(jobs.Rows("SPR_VAL_OPR_SELECT_BY_ID", "@VO_ID", first).Rows(0)("SPR_ID")), CInt(added("SPR_ID")))
             Assert.Equal(2, CInt(added("NPP")))
             Assert.Equal("16", CStr(added("N_UVED")))
             Assert.Equal(30D, CDec(added("SUMP")))

@@ -101,6 +101,65 @@ Public Class DocumentJobs
         Return Rows("UK_SELECT", "@RESIDENT_ID", ResidentID).Rows.Cast(Of DataRow).Max(Function(r) CInt(r("PS_ID")))
     End Function
 
+    ''' <summary>
+    ''' A currency operation (181-И, code 10100, credited, in USD, notice and contract К-7) entered as a new certificate
+    ''' in its card from the operation list's «Добавить»; returns its VO_ID.
+    ''' </summary>
+    Public Function AddOperation(nUved As String, sum As String) As Integer
+        Dim frm = Open(Of FrmMDI_VO)(MDI.MDIForm.VO)
+        Using answers = New ModalAnswers() With {.Yes = True}
+            answers.Answer(Of FrmSPR_VAL_OPRD_181I)(
+                Sub(d)
+                    d.tbD_PRED.Text = "02.04.2024"
+                    d.cmbDIRECTION.SelectedIndex = d.cmbDIRECTION.FindString("1")
+                    d.tbN_UVED.Text = nUved
+                    d.tbD_UVED.Text = "01.04.2024"
+                    d.tbD_SPR.Text = "01.04.2024"
+                    d.cmbKODOP.SelectedIndex = d.cmbKODOP.FindStringExact("10100")
+                    d.cmbVALP.Text = "840"
+                    d.tbSUMP.Text = sum
+                    d.cmbVALK.Text = "840"
+                    d.tbSUMK.Text = sum
+                    d.tbN_DOG.Text = "К-7"
+                    d.tbD_DOG.Text = "10.01.2024"
+                    d.cmbPR_PRED_DOC.SelectedIndex = 4
+                    d.cmdAdd.PerformClick()
+                End Sub)
+            frm.Add("2")
+            Assert.True(answers.Texts.Count = 1 AndAlso answers.Texts(0).Contains("Справка добавлена."), String.Join(" | ", answers.Texts))
+        End Using
+        Return Rows("SPR_VAL_OPR_SELECT_VO", "@RESIDENT_ID", ResidentID).Rows.Cast(Of DataRow).Max(Function(r) CInt(r("VO_ID")))
+    End Function
+
+    ''' <summary>
+    ''' A confirming document (181-И, code 02_3, from Germany, of the given currencies and sums) of the UK entered as a new
+    ''' certificate in its card from the certificate list's «Добавить»; returns its PD_ID.
+    ''' </summary>
+    Public Function AddDocument(ps As Integer, nDoc As String, sum As String, Optional valk As String = "840", Optional sumk As String = Nothing) As Integer
+        Dim frm = Open(Of FrmMDI_SPD)(MDI.MDIForm.SPD)
+        Using answers = New ModalAnswers() With {.Yes = True}
+            answers.Answer(Of FrmSPR_CONFIRMD_181I)(
+                Sub(d)
+                    d.cmbUK.SelectedValue = ps
+                    d.tbD_PRED.Text = "02.05.2024"
+                    d.tbD_DOC.Text = "01.05.2024"
+                    d.tbN_GTD.Text = nDoc
+                    d.cmbKODD.SelectedIndex = d.cmbKODD.FindString("02_3")
+                    d.cmbPRIZ_POST.SelectedIndex = 0
+                    d.cmbKODS.SelectedIndex = d.cmbKODS.FindString("276")
+                    d.cmbVALP.Text = "840"
+                    d.tbSUMP.Text = sum
+                    d.cmbVALK.Text = valk
+                    d.tbSUMK.Text = If(sumk, sum)
+                    d.cmdAdd.PerformClick()
+                End Sub)
+            frm.Add("2")
+            Assert.True(answers.Texts.Count >= 1 AndAlso answers.Texts(0).Contains("Справка добавлена."), String.Join(" | ", answers.Texts))
+        End Using
+        frm.Dispose() ' the list window closed, as the user leaves it
+        Return Rows("SPR_CONFIRM_SELECT_PD_181I", "@RESIDENT_ID", ResidentID).Rows.Cast(Of DataRow).Max(Function(r) CInt(r("PD_ID")))
+    End Function
+
     ''' <summary>The rows a procedure answers, read as the program reads them.</summary>
     Public Function Rows(procedure As String, ParamArray values As Object()) As DataTable
         Using con As New SqlConnection(db.ConnectionString())

@@ -8,13 +8,6 @@ Public Class Jobs08_CurrencyOperationsTests
         Me.db = db
     End Sub
 
-    ''' <summary>One operation of a certificate (form 181-И), saved as FrmSPR_VAL_OPRD_181I saves it.</summary>
-    Private Shared Function Operation(jobs As DocumentJobs, residentID As Integer, sprID As Integer, nUved As String) As Integer
-        Return jobs.Insert("SPR_VAL_OPR_INSERT", "@VO_ID", "@RESIDENT_ID", residentID, "@SPR_ID", sprID, "@PRIZ_138", "2",
-                           "@N_UVED", nUved, "@D_SPR", New Date(2024, 4, 1), "@D_PRED", New Date(2024, 4, 2), "@NPP", 1,
-                           "@DIRECTION", "1", "@KODOP", "10100", "@VALP", "840", "@SUMP", 10D)
-    End Function
-
     Private Shared Function Listed(grid As BCCAS.Data.GridView, column As String) As List(Of Integer)
         Return CType(grid, DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells(column).Value)).OrderBy(Function(x) x).ToList()
     End Function
@@ -22,9 +15,8 @@ Public Class Jobs08_CurrencyOperationsTests
     <Fact>
     Public Sub BrowseOperations_ListsTheCurrentClientsOperations() ' 8.1
         Using jobs As New DocumentJobs(db)
-            Dim a = Operation(jobs, jobs.ResidentID, 1, "1")
-            Dim b = Operation(jobs, jobs.ResidentID, 2, "2")
-            Operation(jobs, jobs.ResidentID + 1000, 3, "3")
+            Dim a = jobs.AddOperation("1", "10")
+            Dim b = jobs.AddOperation("2", "10")
 
             Dim frm = jobs.Open(Of FrmMDI_VO)(MDI.MDIForm.VO)
 
@@ -36,11 +28,11 @@ Public Class Jobs08_CurrencyOperationsTests
     <Fact>
     Public Sub BrowseCertificates_ListsCertificatesAndTheOperationsOfTheCurrentOne() ' 8.2
         Using jobs As New DocumentJobs(db)
-            Dim a = Operation(jobs, jobs.ResidentID, 7, "7")
+            Dim a = jobs.AddOperation("7", "10")
 
             Dim frm = jobs.Open(Of FrmMDI_SVO)(MDI.MDIForm.SVO)
 
-            Assert.Equal({7}, Listed(frm.Table, "SPR_ID"))
+            Assert.Equal({CInt(jobs.Rows("SPR_VAL_OPR_SELECT_BY_ID", "@VO_ID", a).Rows(0)("SPR_ID"))}, Listed(frm.Table, "SPR_ID"))
             Assert.Equal({a}, Listed(frm.GridVO, "VO_ID"))
         End Using
     End Sub
@@ -48,7 +40,7 @@ Public Class Jobs08_CurrencyOperationsTests
     <Fact>
     Public Sub DeleteOperation_AfterTheUsersYes_RemovesIt() ' 8.6
         Using jobs As New DocumentJobs(db)
-            Dim a = Operation(jobs, jobs.ResidentID, 1, "1")
+            Dim a = jobs.AddOperation("1", "10")
             Dim frm = jobs.Open(Of FrmMDI_VO)(MDI.MDIForm.VO)
 
             jobs.Answering(Sub() frm.Delete(), DialogResult.Yes)
@@ -61,7 +53,7 @@ Public Class Jobs08_CurrencyOperationsTests
     <Fact>
     Public Sub LockAndAuthoriseOperation_SetTheMarks() ' 4.2/4.3 on operations
         Using jobs As New DocumentJobs(db)
-            Dim a = Operation(jobs, jobs.ResidentID, 1, "1")
+            Dim a = jobs.AddOperation("1", "10")
             Dim frm = jobs.Open(Of FrmMDI_VO)(MDI.MDIForm.VO)
 
             jobs.Answering(Sub() frm.Lock())

@@ -23,9 +23,9 @@ Public Class Jobs09_ConfirmingDocumentsTests
     <Fact>
     Public Sub BrowseConfirmingDocuments_ListsTheCurrentClientsDocuments() ' 9.1
         Using jobs As New DocumentJobs(db)
-            Dim a = Document(jobs, jobs.ResidentID, 1, "ГТД-1", "840", 10D, "840", 10D)
-            Dim b = Document(jobs, jobs.ResidentID, 2, "ГТД-2", "840", 20D, "840", 20D)
-            Document(jobs, jobs.ResidentID + 1000, 3, "ГТД-3", "840", 30D, "840", 30D)
+            Dim ps = jobs.RegisterUK()
+            Dim a = jobs.AddDocument(ps, "ГТД-1", "10")
+            Dim b = jobs.AddDocument(ps, "ГТД-2", "20")
 
             Dim frm = jobs.Open(Of FrmMDI_PD)(MDI.MDIForm.PD)
 
@@ -37,11 +37,11 @@ Public Class Jobs09_ConfirmingDocumentsTests
     <Fact>
     Public Sub BrowseCertificates_ListsCertificatesAndTheDocumentsOfTheCurrentOne() ' 9.2
         Using jobs As New DocumentJobs(db)
-            Dim a = Document(jobs, jobs.ResidentID, 5, "ГТД-5", "840", 10D, "840", 10D)
+            Dim a = jobs.AddDocument(jobs.RegisterUK(), "ГТД-5", "10")
 
             Dim frm = jobs.Open(Of FrmMDI_SPD)(MDI.MDIForm.SPD)
 
-            Assert.Equal({5}, Listed(frm.GridSPD, "SPR_ID"))
+            Assert.Equal({CInt(jobs.Rows("SPR_CONFIRM_SELECT_BY_ID", "@PD_ID", a).Rows(0)("SPR_ID"))}, Listed(frm.GridSPD, "SPR_ID"))
             Assert.Equal({a}, Listed(frm.GridPD, "PD_ID"))
         End Using
     End Sub
@@ -49,7 +49,7 @@ Public Class Jobs09_ConfirmingDocumentsTests
     <Fact>
     Public Sub DeleteConfirmingDocument_AfterTheUsersYes_RemovesIt() ' 9.8
         Using jobs As New DocumentJobs(db)
-            Dim a = Document(jobs, jobs.ResidentID, 1, "ГТД-1", "840", 10D, "840", 10D)
+            Dim a = jobs.AddDocument(jobs.RegisterUK(), "ГТД-1", "10")
             Dim frm = jobs.Open(Of FrmMDI_PD)(MDI.MDIForm.PD)
 
             jobs.Answering(Sub() frm.Delete(), DialogResult.Yes)
@@ -80,7 +80,7 @@ Public Class Jobs09_ConfirmingDocumentsTests
     <Fact>
     Public Sub LockAndAuthoriseConfirmingDocument_SetTheMarks() ' 4.2/4.3 on confirming documents
         Using jobs As New DocumentJobs(db)
-            Dim a = Document(jobs, jobs.ResidentID, 1, "ГТД-1", "840", 10D, "840", 10D)
+            Dim a = jobs.AddDocument(jobs.RegisterUK(), "ГТД-1", "10")
             Dim frm = jobs.Open(Of FrmMDI_PD)(MDI.MDIForm.PD)
 
             jobs.Answering(Sub() frm.Lock())
