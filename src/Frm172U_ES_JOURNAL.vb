@@ -654,7 +654,7 @@ Public Class Frm172U_ES_JOURNAL
         strFULLNAME_FILE_FOR_DB = ""
 
         tbReplyFile.Text = ""
-        If GridDoc.CurrentRowIndex >= 0 Then
+        If GridDoc.CurrentRowIndex >= 0 And GridDocCount > 0 Then
             CurrentFILE_ID = CInt(GridDoc(GridDoc.CurrentRowIndex, TSGrids.GetColNumberByName(ts, tsColumnsCount, "FILE_ID")))
             ' Only codes "0" to "2" change the selection. NULL or any other value leaves the
             ' previous selection as it is.

@@ -445,8 +445,8 @@ Public Class Frm172U_ES_JOURNAL_DETAILS
         CurrentNPP_ID = 0
         strFULLNAME_FILE_FROM_DB_TEMP = ""
         strFULLNAME_FILE_FOR_DB = ""
-        ' CurrentRowIndex is -1 when the view has no rows.
-        If GridDoc.CurrentRowIndex >= 0 Then
+        ' The row count is checked too: Mono's DataGrid reports row 0 on an empty view.
+        If GridDoc.CurrentRowIndex >= 0 And GridDocCount > 0 Then
             CurrentNPP_ID = CInt(GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "NPP_ID")))
 
             'Статус ЭС

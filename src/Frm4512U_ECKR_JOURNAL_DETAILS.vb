@@ -500,7 +500,7 @@ Public Class Frm4512U_ECKR_JOURNAL_DETAILS
         CurrentNPP_ID = 0
 
 
-        If GridDoc.CurrentRowIndex >= 0 Then
+        If GridDoc.CurrentRowIndex >= 0 And GridDocCount > 0 Then
 
 
             CurrentNPP_ID = CType(GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "NPP_ID")), Integer)

@@ -721,7 +721,7 @@ Public Class Frm4512U_ECVT_JOURNAL
         tbReplyFile.Text = ""
         strFULLNAME_FILE_FOR_DB = ""
 
-        If Me.GridDoc.CurrentRowIndex >= 0 Then
+        If Me.GridDoc.CurrentRowIndex >= 0 And GridDocCount > 0 Then
 
             CurrentFILE_ID = CInt(GridDoc.Item(Me.GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "FILE_ID")))
 

@@ -439,7 +439,7 @@ Public Class Frm4512U_ECVT_JOURNAL_DETAILS
 
     Private Sub FillFieldsCurEM()
         CurrentNPP_ID = 0
-        If GridDoc.CurrentRowIndex >= 0 Then
+        If GridDoc.CurrentRowIndex >= 0 And GridDocCount > 0 Then
             CurrentNPP_ID = GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "NPP_ID"))
 
             If IsDBNull(GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "STATUS_CHECK"))) Then

@@ -649,7 +649,7 @@ Public Class Frm4512U_ESKR_JOURNAL
         CurrentFILE_ID = 0
         tbReplyFile.Text = ""
 
-        If GridDoc.CurrentRowIndex >= 0 Then
+        If GridDoc.CurrentRowIndex >= 0 And GridDocCount > 0 Then
             CurrentFILE_ID = CType(Me.GridDoc(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "FILE_ID")), Integer)
 
             ' A DBNull or unlisted status leaves cmbPR_KVITOK as it was.

@@ -401,7 +401,7 @@ Public Class Frm4512U_ESKR_JOURNAL_DETAILS
         ' Reset first so that with no current row the paint handler skips repositioning.
         CurrentNPP_ID = 0
 
-        If GridDoc.CurrentRowIndex >= 0 Then
+        If GridDoc.CurrentRowIndex >= 0 And GridDocCount > 0 Then
             CurrentNPP_ID = GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "NPP_ID"))
 
             ' This is the inverse of the mapping in btnSave_Click: NULL selects index 0, code 1

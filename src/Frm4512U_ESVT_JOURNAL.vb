@@ -656,7 +656,7 @@ Public Class Frm4512U_ESVT_JOURNAL
         tbReplyFile.Text = ""
         strFULLNAME_FILE_FROM_DB_TEMP = ""
         strFULLNAME_FILE_FOR_DB = ""
-        If GridDoc.CurrentRowIndex >= 0 Then
+        If GridDoc.CurrentRowIndex >= 0 And GridDocCount > 0 Then
 
             CurrentFILE_ID = CInt(GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "FILE_ID")))
 

@@ -408,7 +408,7 @@ Public Class Frm4512U_ESVT_JOURNAL_DETAILS
 
         ' This is reset first so GridDoc_Paint skips repositioning when no row is current.
         CurrentNPP_ID = 0
-        If GridDoc.CurrentRowIndex >= 0 Then
+        If GridDoc.CurrentRowIndex >= 0 And GridDocCount > 0 Then
 
             CurrentNPP_ID = GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "NPP_ID"))
 

@@ -424,7 +424,7 @@ Public Class Frm4512U_ESVT_JOURNAL_KVIT_RECEIVE
         CurrentFILE_ID = 0
         CurrentNPP_ID = 0
 
-        If GridDoc.CurrentRowIndex >= 0 Then
+        If GridDoc.CurrentRowIndex >= 0 And GridDocCount > 0 Then
 
             CurrentFILE_ID = CType(GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "FILE_ID")), Integer)
             CurrentNPP_ID = CType(GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "NPP_ID")), Integer)

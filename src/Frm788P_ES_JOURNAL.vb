@@ -673,7 +673,7 @@ Public Class Frm788P_ES_JOURNAL
         tbReplyFile.Text = ""
         strFULLNAME_FILE_FOR_DB = ""
 
-        If GridDoc.CurrentRowIndex >= 0 Then
+        If GridDoc.CurrentRowIndex >= 0 And GridDocCount > 0 Then
             CurrentFILE_ID = GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "FILE_ID"))
 
             ' For NULL or any code other than 0, 1 or 2 the list keeps its previous selection.

@@ -358,7 +358,7 @@ Partial Public Class Frm788P_ES_JOURNAL_DETAILS
 	Private Sub FillFieldsCurEM()
 		' Reset first so that an empty grid leaves no message id for Paint to restore.
 		CurrentNPP_ID = 0
-		If GridDoc.CurrentRowIndex >= 0 Then
+		If GridDoc.CurrentRowIndex >= 0 And GridDocCount > 0 Then
 			CurrentNPP_ID = GridDoc.Item(GridDoc.CurrentRowIndex, TSGrids.GetColNumberByName(ts, tsColumnsCount, "NPP_ID"))
 			' The combo box order is 0 pending (NULL), 1 rejected ("1"), 2 accepted ("0"). Any
 			' other STATUS_CHECK value leaves the previous selection in place.

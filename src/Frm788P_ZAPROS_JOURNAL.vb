@@ -827,7 +827,7 @@ Public Class Frm788P_ZAPROS_JOURNAL
         tbReplyFile.Text = ""
         strFULLNAME_FILE_FOR_DB = ""
 
-        If GridDoc.CurrentRowIndex >= 0 Then
+        If GridDoc.CurrentRowIndex >= 0 And GridDocCount > 0 Then
 
             CurrentFILE_ID = CInt(GridDoc.Item(GridDoc.CurrentRowIndex, TSGrids.GetColNumberByName(ts, tsColumnsCount, "FILE_ID")))
 

@@ -414,7 +414,7 @@ Partial Public Class Frm788P_ZAPROS_JOURNAL_DETAILS
         ' 0 means no current request, and GridDoc_Paint skips repositioning for it.
         CurrentNPP_ID = 0
 
-        If GridDoc.CurrentRowIndex >= 0 Then
+        If GridDoc.CurrentRowIndex >= 0 And GridDocCount > 0 Then
             CurrentNPP_ID = CInt(GridDoc(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "NPP_ID")))
 
             ' NULL selects index 0, "0" selects index 2, and "1" selects index 1. Any other value

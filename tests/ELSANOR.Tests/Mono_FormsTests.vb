@@ -105,4 +105,44 @@ Public Class Mono_FormsTests
         Assert.True(logoShown)
     End Sub
 
+    ' 13.3 4512-У ЭСВТ and 14.17 172-У journals of archive files: a selection that finds no archive («не принят») says so in
+    ' an empty list, with no error; 172-У details of an archive with no messages open empty, with no error.
+    <Fact>
+    Public Sub EmptyJournals_OpenWithoutError()
+        ReadBCCASSET()
+        Dim archive = Insert(db.ConnectionString(), "U172_ES_INSERT", "@FILE_ID", "@ARJFILENAME", "UFTS_" & Guid.NewGuid().ToString("N").Substring(0, 6) & ".arj",
+                             "@NUM_F", 9, "@DATE_F", #3/9/2024#, "@DATE_O", #3/9/2024#, "@PR_KVITOK", "0")
+        Dim listed As New List(Of Integer), texts As List(Of String)
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers().
+                Answer(Of Frm4512U_ESVT_JOURNAL)(
+                    Sub(f)
+                        f.cmbPR_KVITOK_USL.SelectedIndex = 3
+                        f.btnSelect.PerformClick()
+                        listed.Add(DirectCast(f.GridDoc.DataSource, DataSet).Tables(0).Rows.Count)
+                    End Sub).
+                Answer(Of Frm172U_ES_JOURNAL)(
+                    Sub(f)
+                        f.cmbPR_KVITOK_USL.SelectedIndex = 3
+                        f.btnSelect.PerformClick()
+                        listed.Add(DirectCast(f.GridDoc.DataSource, DataSet).Tables(0).Rows.Count)
+                        f.cmbPR_KVITOK_USL.SelectedIndex = 0
+                        f.btnSelect.PerformClick()
+                        Dim rows = DirectCast(f.GridDoc.DataSource, DataSet).Tables(0).Rows.Cast(Of DataRow).ToList()
+                        f.GridDoc.CurrentRowIndex = rows.FindIndex(Function(r) CInt(r("FILE_ID")) = archive)
+                        Run(f, "MnuEdit_Click")
+                    End Sub).
+                Answer(Of Frm172U_ES_JOURNAL_DETAILS)(Sub(f) listed.Add(DirectCast(f.GridDoc.DataSource, DataView).Count))
+                Run(main, "mnuESVT_Journal_Click")
+                Run(main, "mnu172U_ES_Journal_Click")
+                texts = answers.Texts
+            End Using
+        Finally
+            CloseMainWindow()
+        End Try
+        Assert.DoesNotContain(texts, Function(t) t.Contains("Ошибка"))
+        Assert.Equal({0, 0, 0}, listed.ToArray())
+    End Sub
+
 End Class
