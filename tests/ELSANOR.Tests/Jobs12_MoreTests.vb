@@ -53,6 +53,35 @@ Public Class Jobs12_MoreTests
         Assert.True(CBool(saved("STATUS")))
     End Sub
 
+    ' 12.1 Информер валютного контроля → «Выполнить анализ документов ВК»: confirmed twice, the analysis runs; asked
+    ' again, the question tells when the last analysis ran.
+    <Fact>
+    Public Sub Informer_RunsTheAnalysisAndTellsWhenItLastRan()
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers With {.Yes = True}
+                answers.Answer(Of FrmVK_INFORMER)(
+                    Sub(f)
+                        For Each attempt In {1, 2}
+                            f.btnRefresh.PerformClick()
+                            Dim until = Date.Now.AddSeconds(20)
+                            While Not f.btnRefresh.Enabled AndAlso Date.Now < until
+                                Application.DoEvents()
+                            End While
+                        Next
+                    End Sub)
+                Run(main, "mnuInfOpen_Click")
+                Dim asked = answers.Texts.Where(Function(t) t.Contains("запустить процедуру анализа")).ToList()
+                Assert.Equal(2, asked.Count)
+                Assert.Contains("не производился", asked(0))
+                Assert.Contains("Последний анализ документов валютного контроля был выполнен " & Date.Today.ToString("dd.MM.yyyy"), asked(1))
+                Assert.Equal(2, answers.Texts.Where(Function(t) t.Contains("Анализ документов валютного контроля выполнен.")).Count())
+            End Using
+        Finally
+            CloseMainWindow()
+        End Try
+    End Sub
+
     ' 12.2 Предупреждение нарушений → 173-ФЗ ст. 19 ч. 1: «Найти» lists the chosen client's UK and «Печать» hands the
     ' warning report of item 1 with those rows to the viewer.
     <Fact>
@@ -82,11 +111,12 @@ Public Class Jobs12_MoreTests
     End Sub
 
     ' 12.9 Контроль продления даты завершения у УК с автопролонгацией: the chosen UK are saved as the report's
-    ' selection and the prolongation report is shown.
+    ' selection and the prolongation report is shown; the list filtered again shows the UK chosen.
     <Fact>
     Public Sub Prolongation_SavesTheChosenUkAndShowsTheReport()
         Dim name = "ООО «Пролонгация " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
         Dim ids = NewClientWithUk(name, "12090001/1481/0000/2/1")
+        Dim chosen As Integer() = Nothing
         Dim main = MainWindow()
         Try
             Dim answers = New ModalAnswers()
@@ -98,6 +128,8 @@ Public Class Jobs12_MoreTests
                     f.gridPS.ChooseRow(f.gridPS.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PS_ID").Value) = ids(1)).Index, True)
                     f.RadioBtnView.Checked = True
                     f.btnPrint.PerformClick()
+                    f.BtnFilter.PerformClick()
+                    chosen = f.gridPS.ChosenRowsIndex.Select(Function(i) CInt(f.gridPS.Rows(i).Cells("PS_ID").Value)).ToArray()
                 End Sub)
                 Run(main, "mnuListUKToProlong_Click")
                 Assert.True(answers.Texts.Count = 0, String.Join(" | ", answers.Texts))
@@ -109,5 +141,6 @@ Public Class Jobs12_MoreTests
         End Try
         Dim saved = Rows(db.ConnectionString(), "TUNER_REPORTS_SELECT", "@UID", BCCAS.Current.User.UID, "@REPORT_NAME", "FRMOTCHET_PROLONG")
         Assert.Contains(saved.Rows.Cast(Of DataRow)(), Function(r) CInt(r("PS_ID")) = ids(1) AndAlso CInt(r("RESIDENT_ID")) = ids(0))
+        Assert.Equal({ids(1)}, chosen)
     End Sub
 End Class

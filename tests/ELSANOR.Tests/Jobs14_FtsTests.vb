@@ -16,21 +16,6 @@ Public Class Jobs14_FtsTests
         Return Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), prefix & Guid.NewGuid().ToString("N"))).FullName
     End Function
 
-    ''' <summary>
-    ''' A detail of the signed-in bank as the exchanges read it; returns the one it replaces (the seed bank has no
-    ''' KPP).
-    ''' </summary>
-    Private Shared Function SetBankField(name As String, value As String) As String
-        Common.gBankRegNumber.ToString()
-        Dim session = GetType(BCCAS.Bank).Assembly.GetType("BCCAS.Session")
-        Dim bank = session.GetField("Bank", BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Static).GetValue(Nothing)
-        Dim values = DirectCast(GetType(BCCAS.Bank).GetField("_values", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(bank), Dictionary(Of String, String))
-        Dim old As String = Nothing
-        values.TryGetValue(name, old)
-        values(name) = value
-        Return If(old, "")
-    End Function
-
     ''' <summary>A code of a reference list the FTS messages are checked against (procedure LIST_SELECT_NAME).</summary>
     Private Sub SeedCode(list As String, kod As String)
         If Rows(db.ConnectionString(), list & "_SELECT_NAME", "@KOD", kod).Rows.Count = 0 Then
@@ -93,7 +78,7 @@ Public Class Jobs14_FtsTests
         Dim nPc = "2401" & (nEs Mod 9000 + 1000) & "/1000/0000/2/1"
         Dim inn = "7701234567"
         Dim resident = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Импортёр»", "@NAMER_FOR_LIST", "ООО «Импортёр»")
-        Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", resident, "@N_PS", nPc, "@PS_INN", inn)
+        Dim uk = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", resident, "@N_PS", nPc, "@PS_INN", inn)
         SeedCode("VID_TYPES_SDELKI", "010")
         SeedCode("VID_GTD_RESULT", "10")
         Dim foreign = GtdEs(esDir, nEs, "2000", nPc, inn)
@@ -140,7 +125,9 @@ Public Class Jobs14_FtsTests
         Assert.Equal(nPc, CStr(ourRow("N_PC")))
         ' The DT of the right bank's ES is stored; the other's errors are kept instead.
         Assert.Equal(New String() {}, Rows(db.ConnectionString(), "GTD_ES_ERROR_SELECT", "@GTD_ARJ_FTS_DETAILS_ID", ourRow("GTD_ARJ_FTS_DETAILS_ID")).Rows.Cast(Of DataRow).Select(Function(r) r("KOD").ToString()).ToArray())
-        Assert.Contains(Rows(db.ConnectionString(), "GTD_SELECT").Rows.Cast(Of DataRow), Function(r) r("GTD_ARJ_FTS_DETAILS_ID").ToString() = CStr(ourRow("GTD_ARJ_FTS_DETAILS_ID")))
+        Dim dt = Rows(db.ConnectionString(), "GTD_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("GTD_ARJ_FTS_DETAILS_ID").ToString() = CStr(ourRow("GTD_ARJ_FTS_DETAILS_ID")))
+        ' It goes to the UK of its number and that UK's client.
+        Assert.Equal({resident, uk}, {CInt(dt("RESIDENT_ID")), CInt(dt("PS_ID"))})
         Assert.Equal({"17"}, Rows(db.ConnectionString(), "GTD_ES_ERROR_SELECT", "@GTD_ARJ_FTS_DETAILS_ID", foreignRow("GTD_ARJ_FTS_DETAILS_ID")).Rows.Cast(Of DataRow).Select(Function(r) r("KOD").ToString()).ToArray())
 
         ' Each ES has its receipt in the receipts folder, stored with it; the error is named in the other's receipt.
@@ -290,6 +277,7 @@ Public Class Jobs14_FtsTests
         Dim uvDir = NewFolder("uved_")
         Dim arj = "KESDT_1000_0000_" & Date.Today.ToString("yyyyMMdd") & "_" & (Date.Now.Ticks Mod 900 + 100)
         Dim id = Insert(db.ConnectionString(), "GTD_ARJ_BANK_INSERT", "@GTD_ARJ_BANK_ID", "@ARJFILENAME", arj & ".arj", "@NUM_F", 1, "@DATE_F", Date.Today)
+        Dim other = Insert(db.ConnectionString(), "GTD_ARJ_BANK_INSERT", "@GTD_ARJ_BANK_ID", "@ARJFILENAME", arj & "1.arj", "@NUM_F", 2, "@DATE_F", Date.Today)
         Dim notice = "UV" & arj & ".xml"
         File.WriteAllText(Path.Combine(uvDir, notice), "Архивный файл " & arj & ".arj" & vbCrLf & "Результат: принят" & vbCrLf, Text.Encoding.GetEncoding(1251))
         Dim status As String = Nothing
@@ -315,6 +303,8 @@ Public Class Jobs14_FtsTests
         Dim saved = Rows(db.ConnectionString(), "GTD_ARJ_BANK_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("GTD_ARJ_BANK_ID").ToString() = CStr(id))
         Assert.Equal("1", CStr(saved("STATUS_CHECK")))
         Assert.Equal(notice, CStr(saved("KVIT_FILENAME")))
+        ' The bank's other archive keeps no notice.
+        Assert.Equal("", Rows(db.ConnectionString(), "GTD_ARJ_BANK_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("GTD_ARJ_BANK_ID").ToString() = CStr(other))("KVIT_FILENAME").ToString())
         Assert.False(File.Exists(Path.Combine(uvDir, notice)))
         Assert.True(File.Exists(Path.Combine(uvDir, Date.Today.ToString("dd.MM.yyyy"), notice)))
     End Sub
@@ -390,17 +380,37 @@ Public Class Jobs14_FtsTests
         Assert.Equal(notice, CStr(Rows(db.ConnectionString(), "STAT_ARJ_BANK_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("FILE_ID").ToString() = CStr(id))("KVIT_FILENAME")))
     End Sub
 
+    ' 14.7 Формирование архивных файлов (347-П): the form opens with the archive's number of the day, the next after the
+    ' bank's archives of that day.
+    <Fact>
+    Public Sub StatArchives_OpenWithTheNextNumberOfTheDay()
+        ReadBCCASSET()
+        Dim day = Common.gBaseDate.Date
+        Dim numbers = Rows(db.ConnectionString(), "STAT_ARJ_BANK_SELECT").Rows.Cast(Of DataRow).
+            Where(Function(r) Not IsDBNull(r("DATE_F")) AndAlso CDate(r("DATE_F")).Date = day AndAlso Not IsDBNull(r("NUM_F"))).Select(Function(r) CInt(r("NUM_F")))
+        Dim shown As String = Nothing
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmSTAT_ARJ)(Sub(f) shown = f.tbNUM_F.Text)
+                Run(main, "MnuSTAT_ARJ_Click")
+                Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("Номера файла"))
+            End Using
+        Finally
+            CloseMainWindow()
+        End Try
+        Assert.Equal((numbers.DefaultIfEmpty(0).Max() + 1).ToString(), shown)
+    End Sub
+
     ' 14.14 211-П: Приём справок / квитанций из ФНС России: a certificate of the FNS about an account abroad is read
     ' into its query, and the file is moved into the dated subfolder.
     <Fact>
     Public Sub FnsCertificates_AreTakenIntoTheirQueries()
         ReadBCCASSET()
-        Dim oldKpp = SetBankField("KPP", "770101001")
         Dim replies = NewFolder("fns_")
         Dim esId = Insert(db.ConnectionString(), "PR211_INSERT", "@ES_ID", "@ES_YEAR", "2024", "@ES_D_CREATE", #2/1/2024#, "@N_SCHET", "DE89370400440532013000")
         Dim name = "ZAS1" & Common.gBankBIK.Substring(2, 7) & "_996520240201_" & esId.ToString("000000") & ".txt"
         Dim reply = String.Join(vbCrLf, "ИдФайл:F1", "ТелОтпр:100", "ДолжнОтпр:Инспектор", "ФамОтпр:Петрова", "НомЗапр:2024_" & esId,
-                                "ДатаЗапр:01.02.2024", "ИННКО:" & BCCAS.Current.Bank.INN, "КППКО:770101001", "РегНомКО:1000", "НомФ:0",
+                                "ДатаЗапр:01.02.2024", "ИННКО:" & BCCAS.Current.Bank.INN, "КППКО:" & BCCAS.Current.Bank.KPP, "РегНомКО:1000", "НомФ:0",
                                 "НомСпр:15", "ДатаСпр:05.02.2024", "КодНалич:1", "===") & vbCrLf
         File.WriteAllText(Path.Combine(replies, name), reply, Text.Encoding.GetEncoding(866))
         Dim main = MainWindow()
@@ -418,7 +428,6 @@ Public Class Jobs14_FtsTests
         Finally
             CloseMainWindow()
             Common.gPathFromFNS211PR = kept
-            SetBankField("KPP", oldKpp)
         End Try
         Dim query = Rows(db.ConnectionString(), "PR211_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("ES_ID").ToString() = CStr(esId))
         Assert.Equal("1", CStr(query("FNS_REPLY_TYPE")))
@@ -481,7 +490,7 @@ Public Class Jobs14_FtsTests
         Dim ps = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", resident, "@N_PS", nPs)
         Dim es = Text.Encoding.GetEncoding(1251).GetBytes("<?xml version=""1.0"" encoding=""windows-1251""?><TRANSPORT><THEADER><RepType>ufts_vbk</RepType></THEADER><N_PS>" & nPs & "</N_PS></TRANSPORT>")
         Rows(db.ConnectionString(), "U172_INFO_INSERT", "@RESIDENT_ID", resident, "@PS_ID", ps, "@NPP", 1, "@N_PS", nPs, "@NAMER", client,
-             "@INFO_DATE", Common.gBaseDate, "@INFO_RESULT", 1, "@SELECT_FLAG", False, "@ES_XML", es)
+             "@INFO_DATE", Common.gBaseDate, "@INFO_RESULT", 1, "@ES_XML", es)
         Dim main = MainWindow()
         Dim kept = {Common.gPathToES172U, Common.gPathProtokol}
         Common.gPathToES172U = esDir
@@ -555,6 +564,7 @@ Public Class Jobs14_FtsTests
         Dim uvDir = NewFolder("uv172_")
         Dim arj = "UFTS_" & (Date.Now.Ticks Mod 900 + 100) & "_3.arj"
         Dim id = Insert(db.ConnectionString(), "U172_ES_INSERT", "@FILE_ID", "@ARJFILENAME", arj, "@NUM_F", 3, "@DATE_F", #3/1/2024#, "@DATE_O", #3/1/2024#, "@PR_KVITOK", "0")
+        Dim other = Insert(db.ConnectionString(), "U172_ES_INSERT", "@FILE_ID", "@ARJFILENAME", "1" & arj, "@NUM_F", 4, "@DATE_F", #3/1/2024#, "@DATE_O", #3/1/2024#, "@PR_KVITOK", "0")
         Dim notice = "UVRUBVBK_" & Path.GetFileNameWithoutExtension(arj) & ".xml"
         File.WriteAllText(Path.Combine(uvDir, notice), "<?xml version=""1.0"" encoding=""utf-8""?><UV><ARH>" & arj & "</ARH><REZ_ARH>принят</REZ_ARH>" &
                           "<DATE_ARH>01/03/2024</DATE_ARH><DATE_UV>04/03/2024</DATE_UV><TIME_UV>10:00:00</TIME_UV><SIZE_ARH>1024</SIZE_ARH>" &
@@ -575,14 +585,15 @@ Public Class Jobs14_FtsTests
         Assert.Equal("1", saved("PR_KVITOK").ToString())
         Assert.Equal(#3/4/2024#, CDate(saved("D_REPLY")).Date)
         Assert.Equal(notice, saved("REPLY_FILENAME").ToString())
+        ' The other archive keeps its status.
+        Assert.Equal("0", Rows(db.ConnectionString(), "U172_ES_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("FILE_ID").ToString() = CStr(other))("PR_KVITOK").ToString())
         Assert.True(File.Exists(Path.Combine(uvDir, Date.Today.ToString("dd.MM.yyyy"), notice)))
     End Sub
 
-    ' 14.2 Формирование архивных файлов (1459-П): the receipts of the folder are listed and chosen; the archiver
-    ' (ARJ32.EXE, a Windows program) is not shipped, so building stops at the program's own message and no archive is
-    ' registered.
+    ' 14.2 Формирование архивных файлов (1459-П): the receipts of the folder are listed and chosen, packed by the
+    ' archiver (ARJ32.EXE, stubs/Arj) into a real ARJ archive in the archive folder, and the archive is registered.
     <Fact>
-    Public Sub GtdArchives_StopAtTheMissingArchiver()
+    Public Sub GtdArchives_PackTheReceiptsIntoAnArjArchive()
         ReadBCCASSET()
         Dim kvitDir = NewFolder("kvitka_"), arjDir = NewFolder("arj_")
         Dim receipt = "ET10702070_010324_0012345_B_1000_0000_24" & (Date.Now.Ticks Mod 9000000000L + 1000000000L).ToString() & ".xml"
@@ -605,8 +616,7 @@ Public Class Jobs14_FtsTests
                     f.btnMakeFile.PerformClick()
                 End Sub)
                 Run(main, "MnuGTD_ARJ_Click")
-                Assert.Contains(answers.Texts, Function(t) t.Contains("ARJ32.EXE"))
-                Assert.Contains(answers.Texts, Function(t) t.Contains("Архивный файл не сформирован."))
+                Assert.Contains(answers.Texts, Function(t) t.Contains("успешно сформирован"))
             End Using
         Finally
             CloseMainWindow()
@@ -614,14 +624,17 @@ Public Class Jobs14_FtsTests
             Common.gPathToFTS_1459PP_ARJ_KVIT = kept(1)
         End Try
         Assert.Contains(receipt, listed)
-        Assert.Empty(Directory.GetFiles(arjDir))
-        Assert.Equal(before, Rows(db.ConnectionString(), "GTD_ARJ_BANK_SELECT").Rows.Count)
+        Dim archive = Directory.GetFiles(arjDir).Single()
+        Assert.StartsWith("KESDT_", Path.GetFileName(archive))
+        Assert.Contains(receipt, ArjListing(archive))
+        Assert.Equal(before + 1, Rows(db.ConnectionString(), "GTD_ARJ_BANK_SELECT").Rows.Count)
     End Sub
 
-    ' 14.12 211-П: Формирование архивных файлов: the signed queries of the folder are listed and chosen; the archiver
-    ' (ARJ32.EXE) is not shipped, so packing fails and the archive registered for it is withdrawn again.
+    ' 14.12 211-П: Формирование архивных файлов: the signed queries of the folder are listed and chosen, packed into an
+    ' archive in the archive folder (its name is the one the database gives the registered archive) and the query is
+    ' marked with that archive.
     <Fact>
-    Public Sub FnsArchives_WithdrawTheArchiveWhenPackingFails()
+    Public Sub FnsArchives_PackTheChosenQueries()
         ReadBCCASSET()
         Dim kaDir = NewFolder("ka211_"), arjDir = NewFolder("arj211_")
         Dim esId = Insert(db.ConnectionString(), "PR211_INSERT", "@ES_ID", "@ES_YEAR", "2024", "@ES_D_CREATE", #2/1/2024#)
@@ -644,8 +657,7 @@ Public Class Jobs14_FtsTests
                     f.btnMakeFile.PerformClick()
                 End Sub)
                 Run(main, "mnu211Pr_ARJ_Click")
-                Assert.Contains(answers.Texts, Function(t) t.Contains("ARJ32.EXE"))
-                Assert.Contains(answers.Texts, Function(t) t.Contains("Архивный файл не сформирован."))
+                Assert.Contains(answers.Texts, Function(t) t.Contains("успешно сформирован"))
             End Using
         Finally
             CloseMainWindow()
@@ -653,15 +665,16 @@ Public Class Jobs14_FtsTests
             Common.gPathToFNS211PR_KA_Secret = kept(1)
         End Try
         Assert.Equal({query & ".txt"}, listed.ToArray())
-        Assert.Equal(before, Rows(db.ConnectionString(), "PR211_ARJ_SELECT").Rows.Count)
-        Assert.Equal("", Rows(db.ConnectionString(), "PR211_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("ES_ID").ToString() = CStr(esId))("ARJ_ID").ToString())
+        Assert.Contains(query & ".txt", ArjListing(Directory.GetFiles(arjDir).Single()))
+        Assert.Equal(before + 1, Rows(db.ConnectionString(), "PR211_ARJ_SELECT").Rows.Count)
+        Assert.NotEqual("", Rows(db.ConnectionString(), "PR211_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("ES_ID").ToString() = CStr(esId))("ARJ_ID").ToString())
     End Sub
 
     ' 14.16 172-У: Формирование архивных файлов: the signed messages of the folder are listed with their signatures;
-    ' the archiver (ARJ32.EXE) is not shipped, so building stops at the program's own message and nothing is
+    ' a message of a UK the bank does not keep stops the building at the program's own message and nothing is
     ' registered.
     <Fact>
-    Public Sub GasArchives_StopAtTheMissingArchiver()
+    Public Sub GasArchives_StopAtAnUnknownUk()
         ReadBCCASSET()
         Dim kaDir = NewFolder("ka172_"), arjDir = NewFolder("arj172_"), protocols = NewFolder("prot_")
         Dim message = "VBK2406" & (Date.Now.Ticks Mod 9000 + 1000) & "_1000_0000_1_1_1000_0000.xml"
@@ -683,7 +696,7 @@ Public Class Jobs14_FtsTests
                 End Sub)
                 Run(main, "mnu172U_ES_Arj_Click")
                 Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("УКЭП"))
-                Assert.Contains(answers.Texts, Function(t) t.Contains("ARJ32.EXE"))
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Не найден УК " & message.Substring(3, 8) & "/1000/0000/1/1"))
                 Assert.Contains(answers.Texts, Function(t) t.Contains("Архивный файл не сформирован."))
             End Using
         Finally
@@ -701,7 +714,6 @@ Public Class Jobs14_FtsTests
     <Fact>
     Public Sub FnsQueries_AreWrittenAndRegistered()
         ReadBCCASSET()
-        Dim oldKpp = SetBankField("KPP", "770101001")
         Dim zapDir = NewFolder("zap211_")
         Dim tag = Guid.NewGuid().ToString("N").Substring(0, 6)
         Dim client = "ООО «Счёт " & tag & "»"
@@ -730,7 +742,6 @@ Public Class Jobs14_FtsTests
         Finally
             CloseMainWindow()
             Common.gPathToFNS211PR = kept
-            SetBankField("KPP", oldKpp)
         End Try
         Dim query = Rows(db.ConnectionString(), "PR211_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("SCHET_ID").ToString() = CStr(schet))
         Dim written = File.ReadAllText(Path.Combine(zapDir, query("ES_FILENAME").ToString() & ".txt"), Text.Encoding.GetEncoding(866))
