@@ -145,4 +145,48 @@ Public Class Mono_FormsTests
         Assert.Equal({0, 0, 0}, listed.ToArray())
     End Sub
 
+    ' 13.21 «Перенести в другой отчётный период», answered «Да», then «Нет» to going to that period: the violation leaves
+    ' the list behind the dialog at once (the dialog refreshes it).
+    <Fact>
+    Public Sub MovedViolation_LeavesTheList()
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Перенос»", "@NAMER_FOR_LIST", "ООО «Перенос»", "@TYPE", "U")
+        Dim moved As Integer, before As New List(Of Integer), after As New List(Of Integer)
+        Dim answers As ModalAnswers = Nothing
+        Dim main = MainWindow()
+        ' Started before the answers' own timer, so it ticks first: once the move is confirmed, later questions get «Нет».
+        Using confirmed As New Timer With {.Interval = 10}
+            AddHandler confirmed.Tick, Sub() If answers IsNot Nothing AndAlso answers.Texts.Any(Function(t) t.Contains("перенести нарушение")) Then answers.Yes = False
+            confirmed.Start()
+            answers = New ModalAnswers().
+                Answer(Of Frm4498U)(
+                    Sub(f)
+                        Dim year = Field(Of ComboBox)(f, "cmbYear").Text, month = (Field(Of ComboBox)(f, "cmbMonth").SelectedIndex + 1).ToString("00")
+                        moved = Insert(db.ConnectionString(), "VIOLATIONS_INSERT", "@VIOLATION_ID", "@YEAR", year, "@MONTH", month, "@DECADE", Field(Of ComboBox)(f, "cmbDecade").SelectedIndex + 1,
+                                       "@RESIDENT_ID", client, "@DATE_VIOLATION", New Date(2024, 3, 1), "@KOD_VAL", "840", "@SUM_VIOLATION", 700D,
+                                       "@N_ACCEPT_AKT", "181-И", "@N_PUNKT", "5.7", "@NAMER", "ООО «Перенос»", "@VIOLATION_NPP", 1)
+                        f.BtnRunFilter.PerformClick()
+                        Dim grid = Field(Of GridView)(f, "GridVIOL")
+                        before.AddRange(grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("VIOLATION_ID").Value)))
+                        grid.SetCurrentRow(New PrimaryKey From {{"RESIDENT_ID", client}, {"VIOLATION_ID", moved}, {"VIOLATION_NPP", 1}})
+                        Run(f, "DocumentsContextMenu_ItemClicked", f.DocumentsContextMenu, New ToolStripItemClickedEventArgs(Field(Of ToolStripItem)(f, "menuMoveToNextMonth")))
+                        after.AddRange(grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("VIOLATION_ID").Value)))
+                    End Sub).
+                Answer(Of FrmMoveViolations)(
+                    Sub(f)
+                        f.cmbMonth.SelectedIndex = (f.cmbMonth.SelectedIndex + 1) Mod 12
+                        f.BtnRun.PerformClick()
+                    End Sub)
+            answers.Yes = True
+            Try
+                Run(main, "mnu4498_Make_ES_EVBK_ESPD_Click")
+            Finally
+                CloseMainWindow()
+                answers.Dispose()
+            End Try
+            Assert.Contains(answers.Texts, Function(t) t.Contains("Вы хотите перейти в этот отчётный период?"))
+        End Using
+        Assert.Contains(moved, before)
+        Assert.DoesNotContain(moved, after)
+    End Sub
+
 End Class
