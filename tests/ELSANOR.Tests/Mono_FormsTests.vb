@@ -42,15 +42,16 @@ Public Class Mono_FormsTests
         End Try
     End Sub
 
-    ' Insert (add) and «=» (edit) open the officer's card, Delete asks before deleting; Ctrl+O shows the contract's
-    ' report. (Ctrl+P takes the same path to the printer, whose outcome depends on the machine's printers.)
+    ' Insert (add) and «=» (edit) open the officer's card, Delete asks before deleting; on a UK with «Подписи в ВБК:
+    ' Подтверждать», Ctrl+O (view) and Ctrl+P (print) of its VBK first ask for the signatory (the print job itself
+    ' depends on the machine's printers).
     <Fact>
     Public Sub ShortcutKeys_RunTheToolbarActions()
         Dim officer = Insert(db.ConnectionString(), "UPOLNOMB_INSERT", "@UPOLNOMB_ID", "@FIO", "Клавиши Тест", "@DOL", "Кассир")
         Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Клавиши»", "@NAMER_FOR_LIST", "ООО «Клавиши»", "@TYPE", "U")
-        Dim contract = Insert(db.ConnectionString(), "DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", client, "@DOG_NPP", 1, "@LAST_DOG_NPP", 1, "@IS_CONTRACT", 1,
-                              "@VID_KONTR", "1", "@N_KONTR", "К-F", "@D_KONTR", New Date(2024, 1, 10), "@KVALK", "840", "@SUMK", 1000D)
-        Dim cards As New List(Of String)
+        Dim uk = Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", "24020009/1481/0000/1/1", "@D_PS", New Date(2024, 2, 1),
+                        "@PRIZ_138", "2", "@IS_CONTRACT", 1, "@KVALK", "840")
+        Dim cards As New List(Of String), signatories = 0
         Dim main = MainWindow()
         Try
             ShowMain(main)
@@ -69,15 +70,19 @@ Public Class Mono_FormsTests
             Run(main, "mnuResidents_Click")
             FrmMDI_RESIDENTS.RefreshResidents(RowSelect.Down, client)
             MDI.SelectDocument(MDI.MDIForm.Residents)
-            Run(main, "mnuDogovor_Click")
-            Dim contracts = DirectCast(main.GetMDIForm(MDI.MDIForm.Dogovor), FrmMDI_DOGOVOR)
-            contracts.Table.SetCurrentRow(New PrimaryKey From {{"DOG_ID", contract}})
-            MDI.SelectDocument(MDI.MDIForm.Dogovor)
-            Using answers As New ModalAnswers()
+            Run(main, "mnuUK_Click")
+            Dim register = DirectCast(main.GetMDIForm(MDI.MDIForm.UK), FrmMDI_UK)
+            register.Table.SetCurrentRow(New PrimaryKey From {{"PS_ID", uk}})
+            MDI.SelectDocument(MDI.MDIForm.UK)
+            Using answers = New ModalAnswers().Answer(Of FrmPodpisVBK)(Sub(f) signatories += 1)
+                Run(main, "MnuPrintSignVBKConfirm_Click")
                 Press(main, Keys.Control Or Keys.O)
-                Assert.Contains(Application.OpenForms.OfType(Of FrmReportViewer), Function(f) f.Text = "Основная информация по Контракту")
+                Record.Exception(Sub() Press(main, Keys.Control Or Keys.P))
             End Using
+            Assert.Equal(3, signatories)
+            Assert.Contains(Application.OpenForms.OfType(Of FrmReportViewer), Function(f) f.Text.StartsWith("Просмотр Ведомости Банковского Контроля"))
         Finally
+            Run(main, "MnuPrintSignVBKNo_Click")
             For Each f In Application.OpenForms.OfType(Of FrmReportViewer).ToList()
                 f.Dispose()
             Next
