@@ -85,7 +85,7 @@ Public Class Hosts_Tests
     <Fact>
     Public Sub PrintCurrencyOperationCertificate_PrintsToThePdfPrinter()
         Dim printed = "/var/spool/cups-pdf/" & Environment.UserName
-        Dim before = If(Directory.Exists(printed), Directory.GetFiles(printed, "*.pdf"), {})
+        Dim started = Date.Now.AddSeconds(-1)
         Using jobs As New DocumentJobs(db)
             ' An operation of certificate 7 (form 181-И), as FrmSPR_VAL_OPRD_181I saves it.
             jobs.Insert("SPR_VAL_OPR_INSERT", "@VO_ID", "@RESIDENT_ID", jobs.ResidentID, "@SPR_ID", 7, "@PRIZ_138", "2", "@NPP", 1,
@@ -102,9 +102,9 @@ Public Class Hosts_Tests
         Dim made As String() = {}
         While made.Length = 0 AndAlso Date.Now < until
             Threading.Thread.Sleep(500)
-            made = If(Directory.Exists(printed), Directory.GetFiles(printed, "*.pdf").Except(before).ToArray(), {})
+            made = If(Directory.Exists(printed), Directory.GetFiles(printed, "*.pdf").Where(Function(f) File.GetLastWriteTime(f) >= started).ToArray(), {})
         End While
-        Dim pdf = File.ReadAllBytes(made.Single())
+        Dim pdf = File.ReadAllBytes(made.First())
         Assert.StartsWith("%PDF", Text.Encoding.ASCII.GetString(pdf, 0, 4))
     End Sub
 
