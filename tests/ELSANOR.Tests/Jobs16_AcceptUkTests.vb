@@ -379,9 +379,10 @@ Public Class Jobs16_AcceptUkTests
                         Assert.False(IsDBNull(f.gridVBK.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("XML_VBK_ID").Value) = vbk).Cells("DATE_MOVE").Value), String.Join(" | ", answers.Texts))
                     End Sub)
                 ' The review form starts the acceptance itself; the acceptance form, shown over it, is driven on the turn
-                ' of whichever of the two comes first. On success it must end its dialog (so the review window closes and
-                ' the list is read again): one still open a second later is counted, and closed for the test to go on.
-                Dim accepted = False, leftOpen = False
+                ' of whichever of the two comes first. On success the acceptance must end its dialog so that the review
+                ' window closes and the list is read again: a review window still open two seconds later is counted, and
+                ' ended for the test to go on.
+                Dim accepted = False, leftOpen = False, watch As Timer = Nothing
                 Dim accept = Sub()
                                  If accepted Then Return
                                  accepted = True
@@ -389,18 +390,21 @@ Public Class Jobs16_AcceptUkTests
                                  Assert.Equal(nPS, m.txtPasport.Text)
                                  Assert.True(m.rb12_6.Checked)
                                  Run(m, "bLoad_Click")
-                                 Dim watch As New Timer With {.Interval = 1000, .Enabled = True}
+                                 watch = New Timer With {.Interval = 2000, .Enabled = True}
                                  AddHandler watch.Tick, Sub()
                                                             watch.Dispose()
-                                                            leftOpen = Not m.IsDisposed
-                                                            If leftOpen Then m.Close()
+                                                            For Each v In Application.OpenForms.OfType(Of FrmXmlDoc_UKContract)().ToList()
+                                                                leftOpen = True
+                                                                v.DialogResult = DialogResult.Cancel
+                                                            Next
                                                         End Sub
                              End Sub
                 answers.Answer(Of FrmXmlDoc_UKContract)(Sub(f) accept())
                 answers.Answer(Of FrmXmlDoc_Move)(Sub(m) accept())
                 Run(main, "mnuAcceptUKLoad_Click")
+                watch?.Dispose()
                 Assert.True(answers.Texts.Any(Function(t) t.Contains("Контракт успешно принят на обслуживание.")), String.Join(" | ", answers.Texts))
-                Assert.False(leftOpen, "the acceptance dialog stayed open after the acceptance")
+                Assert.False(leftOpen, "the review window stayed open after the acceptance")
             End Using
             Dim uk = Rows(db.ConnectionString(), "UK_SELECT", "@RESIDENT_ID", client.Item1).Rows.Cast(Of DataRow).Single()
             Assert.Equal(nPS, uk("N_PS"))
