@@ -13,7 +13,7 @@ Public Class Jobs16_DistributionTests
 
     ' 16.1 Mass conversion of PS to the 181-И form (the signed-in user has network number 000): the bank's open PS
     ' still in the 138-И form are counted, converted after the user's OK and listed in PS_CONVERT.TXT in the protocol
-    ' folder; a closed PS keeps its form. Notepad, which would show the protocol, is not on this machine.
+    ' folder, which the notepad stand-in (stubs/Notepad) is started with; a closed PS keeps its form.
     <Fact>
     Public Sub MassConversionToUk_ConvertsTheOpenPsAndListsThemInTheProtocol()
         Dim name = "ООО «Приведение " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
@@ -33,14 +33,14 @@ Public Class Jobs16_DistributionTests
         Dim main = MainWindow()
         gPathProtokol = folder
         Try
+            Dim notepads = Running("notepad.exe")
             Using answers = New ModalAnswers() With {.Yes = True}
                 Run(main, "mnuPS_to_UK_Convert_Click")
-                Assert.True(answers.Texts.Count = 3, String.Join(" | ", answers.Texts))
+                Assert.True(answers.Texts.Count = 2, String.Join(" | ", answers.Texts))
                 Assert.Contains("ПС для приведения к форме Инструкции Банка России № 181-И", answers.Texts(0))
                 Assert.Contains("Массовое приведение ПС к форме Инструкции Банка России № 181-И выполнено", answers.Texts(1))
-                Assert.Contains("FileNotFoundException", answers.Texts(2))
-                Assert.Contains("Interaction.Shell", answers.Texts(2))
             End Using
+            Assert.Equal({folder & "\PS_CONVERT.TXT"}, Started("notepad.exe", notepads))
             Assert.Equal("2", CStr(Rows(db.ConnectionString(), "UK_SELECT", "@PS_ID", open).Rows(0)("PRIZ_138")))
             Assert.Equal("1", CStr(Rows(db.ConnectionString(), "UK_SELECT", "@PS_ID", closed).Rows(0)("PRIZ_138")))
             Dim listed = File.ReadAllLines(Path.Combine(folder, "PS_CONVERT.TXT"), Text.Encoding.Default)
@@ -60,9 +60,9 @@ Public Class Jobs16_DistributionTests
         End Try
     End Sub
 
-    ' 16.23 Distribution of a payment over PD: the client's payment of 500 chosen in «Распределение платежей»,
-    ' «Распределить» automatically onto both its PD (300 and 400) puts 300 onto the first and only the 200 left onto
-    ' the second; the payment is then fully distributed and the PD stand among those it went to.
+    ' 16.23 Distribution of a payment over PD: the client's payment of 500 for exported goods chosen in «Распределение
+    ' платежей», «Распределить» automatically onto both its PD (300 and 400) puts 300 onto the first and only the 200 left
+    ' onto the second; the payment is then fully distributed and the PD stand among those it went to.
     <Fact>
     Public Sub DistributePayment_AutomaticallyOntoPdUpToThePaymentsRemainder()
         Dim name As String = Nothing
@@ -72,16 +72,18 @@ Public Class Jobs16_DistributionTests
         Dim main = MainWindow()
         Try
             Dim distributed As New Dictionary(Of Integer, Decimal)
-            Dim left As String = Nothing
+            Dim left As String = Nothing, title As String = Nothing
             Using answers = New ModalAnswers()
                 answers.Answer(Of FrmRaspOplata)(
                     Sub(f)
                         f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(name)
                         f.gridOplata.CurrentCell = f.gridOplata.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("OPL_ID").Value) = ids(2)).Cells("OPL_ID")
+                        Assert.True(f.btnRaspPD.Enabled)
                         Run(f, "btnRaspPD_Click")
                     End Sub)
                 answers.Answer(Of FrmRaspOplataSPR_CONFIRM)(
                     Sub(f)
+                        title = f.Text
                         For Each r In f.gridAutoN.Rows.Cast(Of DataGridViewRow).ToList()
                             f.gridAutoN.ChooseRow(r.Index, True)
                         Next
@@ -96,6 +98,8 @@ Public Class Jobs16_DistributionTests
                 Assert.Contains("платёж полностью распределён", answers.Texts(0))
                 Assert.Contains("успешно обработано : 2", answers.Texts(1))
             End Using
+            ' The payment of an operation code of exported goods is distributed as such.
+            Assert.Equal("Распределение Платежа на ПД (Экспорт товаров)", title)
             Assert.Equal(300D, distributed(ids(1)))
             Assert.Equal(200D, distributed(second))
             Assert.Equal(0D, CDec(left))
