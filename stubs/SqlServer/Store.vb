@@ -118,6 +118,8 @@ Public Class SqlStore
             If name = "SEND_LOG_VBK_4212U_INSERT" AndAlso Not args.Any(Function(a) a.Name.Equals("D_SEND", StringComparison.OrdinalIgnoreCase)) Then args.Add(New SqlArg With {.Name = "D_SEND", .Value = Now})
             Dim formed = FormedReport(name, args)
             If formed IsNot Nothing Then Return formed
+            Dim totals = ListTotals(name, args)
+            If totals IsNot Nothing Then Return totals
             If name = "VK_INFORMER_UPDATE" OrElse name = "VK_INFORMER_GET_UPDATE_RESULTS" Then Return InformerAnalysis(name, args)
             If name = "TUNER_PATH_SAVE" OrElse name = "TUNER_PATH_SAVE_ALL_BANKS" OrElse name = "TUNER_PATH_SELECT_BY_NAME" Then Return TunerPath(name, args)
             If name = "GRAFIC_FILES_LIST_CHANGE_TYPE_SAVE" OrElse name = "GRAFIC_FILES_CHANGE_TYPE_SAVE" Then Return ChangeTypeSave(name, args)
@@ -1194,6 +1196,59 @@ Public Class SqlStore
         Dim ofToday = If(tables.TryGetValue("SEND_LOG_VBK_4212U", sent), sent.Rows.Where(Function(x) Normal(Cell(x, "BANK_ID")) = bank AndAlso TypeOf Cell(x, "D_SEND") Is Date AndAlso CDate(Cell(x, "D_SEND")).Date = Date.Today), Enumerable.Empty(Of Dictionary(Of String, Object))())
         number.Rows.Add(New Object() {1 + ofToday.Select(Function(x) CInt(Amount(Cell(x, "ARJ_NPP")))).DefaultIfEmpty(0).Max()})
         res.Sets.Add(number)
+        Return res
+    End Function
+
+    ''' <summary>The totals of a list report (its subreport «Итоги»): per currency (KODVAL: every VALP, VALK or KVALK of
+    ''' the rows) the sums of the rows its list procedure answers for the same filters (where the totals name them apart:
+    ''' @TYPE_35 is the list's @TYPE, @N_PS the UK of that number). A column *_VALP sums SUMP of the rows paid in the
+    ''' currency, any other SUMK of those whose contract is in it; NACH_ the credits (directions 1, 7, 8, as the payment
+    ''' card pairs them), SPIS_ the debits (2, 9, 0), RAZN_ credits less debits, SUMMA_ all, KOL_ counts the rows.
+    ''' OTCHET_SPR_CONFIRM_ITOGI's @PR_NOT_CALC '*' leaves out the PD marked not to be calculated. No rows, no currency.</summary>
+    Private Function ListTotals(name As String, args As List(Of SqlArg)) As CallResult
+        Dim list = If(name = "ITOGI_OPLATA", "OPLATA_SELECT_FOR_OTCHET", If(name = "OTCHET_SPR_CONFIRM_ITOGI", "SPR_CONFIRM_SELECT_PD_OTCHET", If(name = "OTCHET_PS_ITOGI", "OTCHET_PS", Nothing)))
+        If list Is Nothing OrElse Not procs.ContainsKey(name) Then Return Nothing
+        Dim notCalc = args.FirstOrDefault(Function(a) a.Name.Equals("PR_NOT_CALC", StringComparison.OrdinalIgnoreCase))
+        Dim listArgs As New List(Of SqlArg)
+        For Each a In args.Where(Function(x) x IsNot notCalc AndAlso Not x.IsOutput)
+            If a.Name.Equals("TYPE_35", StringComparison.OrdinalIgnoreCase) Then
+                listArgs.Add(New SqlArg With {.Name = "TYPE", .Value = a.Value})
+            ElseIf name = "ITOGI_OPLATA" AndAlso a.Name.Equals("N_PS", StringComparison.OrdinalIgnoreCase) Then
+                Dim ps = If(TypeOf a.Value Is DBNull OrElse TdsType.ToText(a.Value).Trim() = "", a.Value, Lookup("PS", "N_PS", a.Value, "PS_ID"))
+                listArgs.Add(New SqlArg With {.Name = "PS_ID", .Value = If(TypeOf ps Is DBNull AndAlso Not TypeOf a.Value Is DBNull, CObj(-1), ps)})
+            Else
+                listArgs.Add(a)
+            End If
+        Next
+        Dim listed = [Call](list, listArgs).Sets(0)
+        Dim at = Function(r As Object(), c As String) If(listed.Columns.IndexOf(c) >= 0, r(listed.Columns.IndexOf(c)), DBNull.Value)
+        Dim valk = Function(r As Object()) If(TypeOf at(r, "VALK") Is DBNull, at(r, "KVALK"), at(r, "VALK"))
+        Dim rows = listed.Rows.Where(Function(r) notCalc Is Nothing OrElse TypeOf notCalc.Value Is DBNull OrElse Normal(at(r, "PR_NOT_CALC")) <> Normal(notCalc.Value)).ToList()
+        Dim currencies = rows.SelectMany(Function(r) {at(r, "VALP"), valk(r)}).Select(Function(v) If(TypeOf v Is DBNull, "", TdsType.ToText(v).Trim())).
+                             Where(Function(v) v <> "").Distinct().OrderBy(Function(v) v, StringComparer.Ordinal).ToList()
+        Dim credit As Func(Of Object(), Boolean) = Function(r) {"1", "7", "8"}.Contains(Normal(at(r, "DIRECTION")))
+        Dim debit As Func(Of Object(), Boolean) = Function(r) {"2", "9", "0"}.Contains(Normal(at(r, "DIRECTION")))
+        Dim rs As New ResultSet()
+        rs.Columns.AddRange(procs(name).Sets(0))
+        For Each kodval In currencies
+            Dim row As New List(Of Object)
+            For Each c In rs.Columns
+                If c = "KODVAL" Then row.Add(kodval) : Continue For
+                Dim inValp = c.EndsWith("_VALP")
+                Dim own = rows.Where(Function(r) Normal(If(inValp, at(r, "VALP"), valk(r))) = Normal(kodval)).ToList()
+                Dim sum = Function(kind As Func(Of Object(), Boolean)) own.Where(kind).Sum(Function(r) Amount(at(r, If(inValp, "SUMP", "SUMK"))))
+                Select Case c.Split("_"c)(0)
+                    Case "NACH" : row.Add(sum(credit))
+                    Case "SPIS" : row.Add(sum(debit))
+                    Case "RAZN" : row.Add(sum(credit) - sum(debit))
+                    Case "KOL" : row.Add(own.Count)
+                    Case Else : row.Add(sum(Function(r) True))
+                End Select
+            Next
+            rs.Rows.Add(row.ToArray())
+        Next
+        Dim res As New CallResult()
+        res.Sets.Add(rs)
         Return res
     End Function
 

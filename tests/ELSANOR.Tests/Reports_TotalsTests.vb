@@ -1,0 +1,90 @@
+' The totals of the list reports (the subreport «Итоги …» their FrmReportViewer.Print_ routine fills by name): the
+' database's totals procedure sums per currency the rows the list itself shows for the same filters.
+Imports System.Reflection
+
+<Collection("Database")>
+Public Class Reports_TotalsTests
+    Private ReadOnly db As DatabaseFixture
+
+    Public Sub New(db As DatabaseFixture)
+        Me.db = db
+    End Sub
+
+    Private Shared Function Control(Of T As Windows.Forms.Control)(frm As Form, name As String) As T
+        Return DirectCast(frm.Controls.Find(name, True).Single(), T)
+    End Function
+
+    Private Shared Sub Pick(frm As Form, combo As String, text As String)
+        Dim c = Control(Of ComboBox)(frm, combo)
+        c.SelectedIndex = c.FindString(text)
+    End Sub
+
+    ' 7.2 then 11.19: three payments entered through the payment card (a credit and a debit in dollars, a credit in
+    ' euro) and the list of the client's payments viewed from «Отчёты → Список платежей»: its subreport «Итоги по
+    ' списку платежей» shows per currency what was credited, debited and their difference.
+    <Fact>
+    Public Sub ListOfPayments_TotalsSumThePaymentsPerCurrency()
+        Dim name = "ООО «Итоги " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name)
+        Insert(db.ConnectionString(), "SCHET_INSERT", "@SCHET_ID", "@RESIDENT_ID", client, "@N_SCHET", "40702840000000000077")
+        Dim main = MainWindow()
+        Dim shown As String
+        Try
+            FrmMDI_RESIDENTS.RefreshResidents(BCCAS.Data.RowSelect.Down, client)
+            MDI.SelectDocument(MDI.MDIForm.Residents)
+            MDI.EditDocument(MDI.MDIForm.Oplata)
+            main.OpenMDIForm(MDI.MDIForm.Oplata)
+            Dim list = DirectCast(main.GetMDIForm(MDI.MDIForm.Oplata), FrmMDI_OPLATA)
+            GetType(Form).GetMethod("OnLoad", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(list, {EventArgs.Empty})
+            MDI.EditDocument(MDI.MDIForm.Oplata)
+            For Each p In {(Direction:="1", Currency:="840", Sum:="150"), (Direction:="2", Currency:="840", Sum:="40"), (Direction:="1", Currency:="978", Sum:="70")}
+                Using answers = New ModalAnswers With {.Yes = True}
+                    answers.Answer(Of FrmOplataD)(
+                        Sub(f)
+                            Pick(f, "cmbDIRECTION", p.Direction)
+                            Control(Of ComboBox)(f, "cmbKODOP").Text = "10100"
+                            Pick(f, "cmbVALP", p.Currency)
+                            Control(Of TextBox)(f, "tbSUMP").Text = p.Sum
+                            Pick(f, "cmbVALK", p.Currency)
+                            Control(Of TextBox)(f, "tbSUMK").Text = p.Sum
+                            Pick(f, "cmbKODS", "840")
+                            Pick(f, "cmbPR_PRED_DOC", "4")
+                            Control(Of Windows.Forms.Control)(f, "tbD_REFER").Text = "04.03.2024"
+                            Run(f, "BtnAdd_Click")
+                        End Sub)
+                    list.Add()
+                    Assert.True(answers.Texts.Count = 1 AndAlso answers.Texts(0).Contains("Платёж добавлен в базу данных."), String.Join(" | ", answers.Texts))
+                End Using
+            Next
+
+            Using answers As New ModalAnswers()
+                answers.Answer(Of FrmOTCHET_OPLATA)(
+                    Sub(f)
+                        Dim clients = Control(Of ComboBox)(f, "cmbResidents")
+                        clients.SelectedIndex = clients.FindStringExact(name)
+                        Control(Of Button)(f, "btnPrint").PerformClick()
+                    End Sub)
+                Run(main, "mnuListOplata_Click")
+                Dim viewer = DirectCast(GetType(FrmReportViewer).GetField("Viewer", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), Control)
+                shown = viewer.Controls(0).Text
+                Assert.True(answers.Texts.Count = 0, String.Join(" | ", answers.Texts))
+            End Using
+        Finally
+            For Each f In Application.OpenForms.OfType(Of FrmReportViewer)().ToList()
+                f.Dispose()
+            Next
+            CloseMainWindow()
+        End Try
+
+        ' The subreport's table: a heading line of the columns, then one line per currency.
+        Dim part = shown.Substring(shown.IndexOf("--- Итоги по списку платежей ---", StringComparison.Ordinal))
+        Dim lines = part.Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries).SkipWhile(Function(l) Not l.StartsWith("ITOGI_OPLATA")).Skip(1).
+                        Select(Function(l) l.Split("|"c).Select(Function(c) c.Trim()).ToArray()).ToList()
+        Assert.Equal({"KODVAL", "NACH_VALP", "SPIS_VALP", "RAZN_VALP", "NACH_VALK", "SPIS_VALK", "RAZN_VALK"}, lines(0))
+        Dim sums = lines.Skip(1).TakeWhile(Function(l) l.Length = 7).ToDictionary(Function(l) l(0), Function(l) l.Skip(1).Select(Function(c) Decimal.Parse(c)).ToArray())
+        Assert.Equal({"840", "978"}, sums.Keys.ToArray())
+        Assert.Equal({150D, 40D, 110D, 150D, 40D, 110D}, sums("840"))
+        Assert.Equal({70D, 0D, 70D, 70D, 0D, 70D}, sums("978"))
+    End Sub
+
+End Class
