@@ -27,6 +27,34 @@ Public Class Jobs11_ReportsTests
         End Using
     End Function
 
+    ' A row saved as a card saves it, the procedure's answer row read back as the card reads it.
+    Private Function Saved(procedure As String, ParamArray values As Object()) As DataRow
+        Using con As New SqlConnection(db.ConnectionString())
+            con.Open()
+            Dim cmd As New SqlCommand(procedure, con) With {.CommandType = CommandType.StoredProcedure}
+            cmd.Parameters.AddWithValue("@BANK_ID", 1)
+            For i As Integer = 0 To values.Length - 1 Step 2
+                cmd.Parameters.AddWithValue(CStr(values(i)), values(i + 1))
+            Next
+            Dim t As New DataTable
+            Using r = cmd.ExecuteReader()
+                t.Load(r)
+            End Using
+            Return t.Rows(0)
+        End Using
+    End Function
+
+    ' A client as its card (FrmRESIDENT) saves it: type, residence, name, INN; the name the lists show is the database's.
+    Private Function SavedClient(name As String, Optional inn As String = "") As Integer
+        Return Insert("RESIDENTS_INSERT", "@RESIDENT_ID", "@TELEX", "", "@TYPE", "U", "@PR_REZ", "R", "@NAMER", name, "@NAMER_S", "",
+                      "@INN", inn, "@KSTR", "643", "@UID", BCCAS.Current.User.UID)
+    End Function
+
+    ' The client's counterparty as its card (FrmIn_PartnerD) saves it.
+    Private Function Partner(client As Integer, name As String) As Integer
+        Return Insert("IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", client, "@NAMEP", name, "@KODS", "276", "@TYPE", "1")
+    End Function
+
     ' What the report viewer (the form's shared viewer) shows after the form's handler ran.
     Private Shared Function Shown() As String
         Dim viewer = DirectCast(GetType(FrmReportViewer).GetField("Viewer", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), Control)
@@ -72,7 +100,7 @@ Public Class Jobs11_ReportsTests
     ' 11.16 List of clients: the checked clients are saved as the selection and listed in the report.
     <Fact>
     Public Sub ListOfClients_ShowsTheClientsInTheReport()
-        Insert("RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Отчётный»", "@NAMER_FOR_LIST", "ООО «Отчётный»", "@INN", "7701000016")
+        SavedClient("ООО «Отчётный»", "7701000016")
         Dim form As New FrmOTCHET_RESIDENTS()
         Dim text = Run(form, Sub()
                       Dim list = Field(Of CheckedListBox)(form, "chkListResidents")
@@ -87,7 +115,8 @@ Public Class Jobs11_ReportsTests
     ' 11.29 Declarations registered by customs: the DT of the bank reach the report.
     <Fact>
     Public Sub DeclarationsByCustoms_ShowsTheDeclarations()
-        Insert("GTD_INSERT", "@PS_ID", "@GTD_ID", 1, "@N_PC", "", "@ND", "10702010/010120/0000001", "@G442", "КОНТРАКТ-1")
+        ' The DT as the loader of FTS messages (FrmGTD_ES) saves it: its UK number, client and UK found by the database.
+        Saved("GTD_INSERT", "@GTD_ID", "1", "@ND", "10702010/010120/0000001", "@N_PC", "", "@UID", BCCAS.Current.User.UID, "@RESIDENT_ID", 0, "@PS_ID", 0, "@RC", 0)
         Dim form As New FrmGTD_OTCHET()
         Dim text = Run(form, Sub()
                   End Sub, "btnPrint_Click")
@@ -111,8 +140,8 @@ Public Class Jobs11_ReportsTests
     ' 11.17 List of counterparties: the foreign partners of the checked clients reach the report.
     <Fact>
     Public Sub ListOfCounterparties_ShowsThePartnersInTheReport()
-        Dim client = Insert("RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Импортёр»", "@NAMER_FOR_LIST", "ООО «Импортёр»")
-        Insert("IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", client, "@NAMEP", "Foreign Supplier GmbH")
+        Dim client = SavedClient("ООО «Импортёр»")
+        Partner(client, "Foreign Supplier GmbH")
         Dim form As New FrmOTCHET_IN_PARTNER()
         Dim text = Run(form, Sub()
                                  Dim list = Field(Of CheckedListBox)(form, "chkListResidents")
@@ -128,8 +157,7 @@ Public Class Jobs11_ReportsTests
     ' Office stand-in writes to a new workbook file in the temp folder.
     <Fact>
     Public Sub ListOfUKToExcel_WritesTheWorkbook()
-        Insert("RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Контрагент»", "@NAMER_FOR_LIST", "ООО «Контрагент»")
-        Insert("VID_KONTR_INSERT", "@KOD", "@TYPE", 0, "@NAMEVID", "Контракт")
+        SavedClient("ООО «Контрагент»")
         Dim before = Directory.GetFiles(Path.GetTempPath(), "Книга*.xlsx").ToList()
         Dim form As New FrmOTCHET_PS_EXCEL()
         Run(form, Sub()
@@ -149,8 +177,10 @@ Public Class Jobs11_ReportsTests
     ' 11.23 List of confirming documents (Crystal): the PD of the bank reach the report.
     <Fact>
     Public Sub ListOfConfirmingDocuments_ShowsThePD()
-        Dim client = Insert("RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Поставщик»", "@NAMER_FOR_LIST", "ООО «Поставщик»")
-        Insert("SPR_CONFIRM_INSERT", "@RC", "@RESIDENT_ID", client, "@N_GTD", "10702030/020224/0000777", "@KODD", "01_3")
+        Dim client = SavedClient("ООО «Поставщик»")
+        ' The PD as its card (FrmSPR_CONFIRMD) saves it, outside any UK.
+        Saved("SPR_CONFIRM_INSERT", "@RESIDENT_ID", client, "@PS_ID", 0, "@SPR_ID", 1, "@NPP", 1, "@KODD", "01_3", "@DIRECTION", 1, "@D_PRED", #2/5/2024#,
+              "@D_DOC", #2/2/2024#, "@N_GTD", "10702030/020224/0000777", "@SUMP", 100D, "@VALP", "840", "@SUMK", 100D, "@UID", BCCAS.Current.User.UID, "@RC", 0)
         Dim form As New FrmOTCHET_CONFIRM_DOC()
         Dim text = Run(form, Sub()
                              End Sub, "btnPrint_Click")
@@ -161,8 +191,7 @@ Public Class Jobs11_ReportsTests
     ' 11.18 List of registered contracts: the report is given the selection and the totals.
     <Fact>
     Public Sub ListOfUK_ShowsTheReport()
-        Insert("RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «УК»", "@NAMER_FOR_LIST", "ООО «УК»")
-        Insert("VID_KONTR_INSERT", "@KOD", "@TYPE", 0, "@NAMEVID", "Контракт")
+        SavedClient("ООО «УК»")
         Dim form As New FrmOTCHET_PS()
         Dim text = Run(form, Sub()
                              End Sub, "btnPrint_Click")
@@ -172,17 +201,16 @@ Public Class Jobs11_ReportsTests
     ' 11.31 Violations of currency legislation.
     <Fact>
     Public Sub Violations_ShowsTheReport()
-        Insert("RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Нарушитель»", "@NAMER_FOR_LIST", "ООО «Нарушитель»")
+        SavedClient("ООО «Нарушитель»")
         Dim form As New FrmOTCHET_VIOLATIONS()
         Dim text = Run(form, Sub()
                              End Sub, "btnPrint_Click")
         Assert.Contains("OTCHET_VIOLATIONS", text)
     End Sub
 
-    ' Clients and contract kinds the selection forms list on Load.
+    ' A client the selection forms list on Load (the contract kinds they list are the seeded ones).
     Private Sub SeedClient(name As String)
-        Insert("RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name)
-        Insert("VID_KONTR_INSERT", "@KOD", "@TYPE", 0, "@NAMEVID", "Контракт")
+        SavedClient(name)
     End Sub
 
     ' 11.32 Settlement saldo by registered contracts.
@@ -267,8 +295,14 @@ Public Class Jobs11_ReportsTests
     ' 11.36 Main information on a chosen UK: the chosen client's contract reaches the UK report.
     <Fact>
     Public Sub UKReport_ShowsTheChosenUK()
-        Dim client = Insert("RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Экспортёр УК»", "@NAMER_FOR_LIST", "ООО «Экспортёр УК»")
-        Insert("PS_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", "24010077/1481/0000/1/1", "@N_KONTR", "EXP-77")
+        Dim client = SavedClient("ООО «Экспортёр УК»")
+        ' The contract as its card (FrmDOGOVOR_Contract) saves it, then the UK registered on it as the UK card
+        ' (FrmUK_Contract) saves it: the contract's number reaches the UK through the database.
+        Dim contract = Saved("DOGOVOR_INSERT", "@RESIDENT_ID", client, "@VID_KONTR", "1", "@PARTNER_ID", Partner(client, "Buyer Ltd"), "@N_KONTR", "EXP-77",
+                             "@D_KONTR", #1/10/2024#, "@KVALK", "840", "@SUMK", 1000D, "@D_END", #12/31/2025#, "@UID", BCCAS.Current.User.UID,
+                             "@DOG_ID_ORIGINAL", 0, "@DOG_ID", 0, "@DOG_NPP", 0, "@RC", 0)
+        Insert("UK_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@NAMEB_OFORM", "АО «Банк»", "@D_PS", #2/1/2024#, "@N_PS", "24010077/1481/0000/1/1",
+               "@NAMER", "ООО «Экспортёр УК»", "@DOG_ID", contract("DOG_ID"), "@DOG_NPP", contract("DOG_NPP"))
         Dim form As New FrmPS_REPORT()
         Dim text = Run(form, Sub()
                                  Dim residents = Field(Of ComboBox)(form, "cmbResidents")
@@ -281,8 +315,8 @@ Public Class Jobs11_ReportsTests
     ' 11.30 Electronic messages with DT received from FTS: the bank's DT fill the list.
     <Fact>
     Public Sub DTFromFTS_ListsTheDeclarations()
-        Insert("RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «ФТС»", "@NAMER_FOR_LIST", "ООО «ФТС»")
-        Insert("GTD_INSERT", "@PS_ID", "@GTD_ID", 2, "@N_PC", "", "@ND", "10702010/050524/0000555")
+        SavedClient("ООО «ФТС»")
+        Saved("GTD_INSERT", "@GTD_ID", "2", "@ND", "10702010/050524/0000555", "@N_PC", "", "@UID", BCCAS.Current.User.UID, "@RESIDENT_ID", 0, "@PS_ID", 0, "@RC", 0)
         Dim form As New FrmDT_LOAD_REPORT()
         Run(form, Sub()
                   End Sub, "btnPrint_Click")
@@ -293,8 +327,10 @@ Public Class Jobs11_ReportsTests
     ' 11.19 List of payments: the client's payments reach the report.
     <Fact>
     Public Sub ListOfPayments_ShowsThePayments()
-        Dim client = Insert("RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Плательщик»", "@NAMER_FOR_LIST", "ООО «Плательщик»")
-        Insert("OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@N_PLAT", "ПП-9911", "@N_REFER", "REF-9911")
+        Dim client = SavedClient("ООО «Плательщик»")
+        ' The payment as its card (FrmOplataD) saves it.
+        Insert("OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@NPP", 1, "@DIRECTION", 1, "@KODOP", "11100", "@VALP", "840", "@SUMP", 50D,
+               "@D_PLAT", #3/4/2024#, "@N_PLAT", "ПП-9911", "@D_REFER", #3/4/2024#, "@N_REFER", "REF-9911", "@PRIZ_138", "2")
         Dim form As New FrmOTCHET_OPLATA()
         Dim text = Run(form, Sub()
                              End Sub, "btnPrint_Click")
@@ -304,7 +340,7 @@ Public Class Jobs11_ReportsTests
     ' 11.20 List of payments (additional form): the report is given the payments with the user's sort.
     <Fact>
     Public Sub ListOfPaymentsAdditional_ShowsTheReport()
-        Insert("RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Плательщик 2»", "@NAMER_FOR_LIST", "ООО «Плательщик 2»")
+        SavedClient("ООО «Плательщик 2»")
         Dim form As New FrmOTСHET_OPLATA_2()
         Dim text = Run(form, Sub()
                              End Sub, "btnPrint_Click")
@@ -315,7 +351,6 @@ Public Class Jobs11_ReportsTests
     <Fact>
     Public Sub SaldoByContracts_ShowsTheReport()
         SeedClient("ООО «Договор»")
-        Insert("VID_KONTR_INSERT", "@KOD", "@TYPE", 4, "@NAMEVID", "Контракт без УК")
         Dim form As New FrmDOGOVOR_SALDO()
         Dim text = Run(form, Sub()
                                  Field(Of CheckBox)(form, "chkAllDogovor").Checked = True
@@ -327,7 +362,6 @@ Public Class Jobs11_ReportsTests
     <Fact>
     Public Sub DebtByContracts_ShowsTheReport()
         SeedClient("ООО «Заём»")
-        Insert("VID_KONTR_INSERT", "@KOD", "@TYPE", 2, "@NAMEVID", "Кредитный договор")
         Dim form As New FrmDOGOVOR_ZADOL()
         Dim text = Run(form, Sub()
                                  Field(Of CheckBox)(form, "chkAllDogovor").Checked = True
@@ -339,7 +373,6 @@ Public Class Jobs11_ReportsTests
     <Fact>
     Public Sub AdvancePayments_ShowsTheReport()
         SeedClient("ООО «Аванс»")
-        Insert("VIDOP_INSERT", "@RC", "@KOD", "11100", "@NAMEOP_INS", "Авансовый платёж")
         Dim form As New FrmOTCHET_OPLATA_ADVANCE()
         Dim text = Run(form, Sub()
                                  Dim codes = Field(Of CheckedListBox)(form, "ChkLstBoxKODOP")
