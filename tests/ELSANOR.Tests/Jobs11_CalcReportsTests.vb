@@ -24,6 +24,28 @@ Public Class Jobs11_CalcReportsTests
         Next
     End Sub
 
+    ''' <summary>A client as its card (FrmRESIDENT) saves it; the name the lists show is the database's.</summary>
+    Private Function SavedClient(name As String) As Integer
+        Return Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@TELEX", "", "@TYPE", "U", "@PR_REZ", "R", "@NAMER", name, "@NAMER_S", "",
+                      "@INN", "", "@KSTR", "643", "@UID", BCCAS.Current.User.UID)
+    End Function
+
+    ''' <summary>A payment of the client as its card (FrmOplataD) saves it, with the fields given.</summary>
+    Private Sub Payment(client As Integer, ParamArray values As Object())
+        Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", New Object() {"@RESIDENT_ID", client, "@NPP", 1, "@DIRECTION", 1, "@VALP", "840", "@PRIZ_138", "2"}.Concat(values).ToArray())
+    End Sub
+
+    ''' <summary>
+    ''' A contract of the client as its card (FrmDOGOVOR_Contract) saves it, with a counterparty as its card (FrmIn_PartnerD)
+    ''' saves it; the database numbers the contract and its version, answered in the row the card reads.
+    ''' </summary>
+    Private Function Contract(client As Integer, kind As String, nKontr As String) As DataRow
+        Dim partner = Insert(db.ConnectionString(), "IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", client, "@NAMEP", "Partner GmbH", "@KODS", "276", "@TYPE", "1")
+        Return Rows(db.ConnectionString(), "DOGOVOR_INSERT", "@RESIDENT_ID", client, "@VID_KONTR", kind, "@PARTNER_ID", partner, "@N_KONTR", nKontr,
+                    "@D_KONTR", #3/2/2026#, "@KVALK", "840", "@SUMK", 1000D, "@D_END", #12/31/2026#, "@UID", BCCAS.Current.User.UID,
+                    "@DOG_ID_ORIGINAL", 0, "@DOG_ID", 0, "@DOG_NPP", 0, "@RC", 0).Rows(0)
+    End Function
+
     Private Shared Sub Pick(combo As ComboBox, text As String)
         combo.SelectedIndex = combo.Items.Cast(Of Object)().ToList().FindIndex(Function(x) x.ToString().Contains(text))
     End Sub
@@ -68,7 +90,8 @@ Public Class Jobs11_CalcReportsTests
     Public Sub F402ExportToKliko_WritesBothSections()
         Dim folder = Path.Combine(Path.GetTempPath(), "F402_KLIKO_" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
-        ' What F402_CALC leaves for the month: one section-1 line of the results.
+        ' What F402_CALC leaves for the month: one section-1 line of the results. Kept as a seeded result row: the 0409402
+        ' figures are the real database's calculation (verification.md section 4), which the stand-in does not make.
         Rows(db.ConnectionString(), "F402_ALL_INSERT", "@UID", BCCAS.Current.User.UID, "@YEAR", "2025", "@MONTH", "06", "@RAZDEL", "1",
              "@REGNB", "1000/0001", "@D_VAL", #6/16/2025#, "@KOD_VAL", "840", "@SUM_VAL", 1234.5D, "@VID_USLUG", "20100", "@VID_DIRECTION", "1",
              "@KODS", "276", "@NAMER", "ООО Экспорт")
@@ -102,8 +125,11 @@ Public Class Jobs11_CalcReportsTests
     ' 11.24 PD entered more than once: with «< все >» clients, groups and UK the report lists the PD of all clients.
     <Fact>
     Public Sub DoublePD_ShowsThePDOfAllClients()
-        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Дубль»", "@NAMER_FOR_LIST", "ООО «Дубль»")
-        Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@RC", "@RESIDENT_ID", client, "@N_GTD", "10702010/010226/0000333")
+        Dim client = SavedClient("ООО «Дубль»")
+        ' The PD as its card (FrmSPR_CONFIRMD) saves it, outside any UK.
+        Rows(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@RESIDENT_ID", client, "@PS_ID", 0, "@SPR_ID", 1, "@NPP", 1, "@KODD", "01_3", "@DIRECTION", 1,
+             "@D_PRED", #2/5/2026#, "@D_DOC", #2/2/2026#, "@N_GTD", "10702010/010226/0000333", "@SUMP", 100D, "@VALP", "840", "@SUMK", 100D,
+             "@UID", BCCAS.Current.User.UID, "@RC", 0)
         Dim main = MainWindow()
         Using answers = New ModalAnswers().Answer(Of FrmSPR_CONFIRM_DOUBLE)(
             Sub(f)
@@ -160,9 +186,9 @@ Public Class Jobs11_CalcReportsTests
     ' 11.12 0409402 → export to MS Excel: the payments of the chosen operation codes are written to the workbook.
     <Fact>
     Public Sub F402ToExcel_WritesThePaymentsOfTheChosenCodes()
-        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Услуги»", "@NAMER_FOR_LIST", "ООО «Услуги»")
-        Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@F402_KODOP", "11100", "@KOD_VAL", "978", "@SUM_VAL", 777.25D, "@N_REFER", "ПП-402-1")
-        Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@F402_KODOP", "10100", "@KOD_VAL", "978", "@SUM_VAL", 1D, "@N_REFER", "ПП-402-2")
+        Dim client = SavedClient("ООО «Услуги»")
+        Payment(client, "@KODOP", "11100", "@SUMP", 777.25D, "@D_REFER", #3/10/2026#, "@F402_KODOP", "11100", "@KOD_VAL", "978", "@SUM_VAL", 777.25D, "@N_REFER", "ПП-402-1")
+        Payment(client, "@KODOP", "10100", "@SUMP", 1D, "@D_REFER", #3/10/2026#, "@F402_KODOP", "10100", "@KOD_VAL", "978", "@SUM_VAL", 1D, "@N_REFER", "ПП-402-2")
         Dim folder = Path.Combine(Path.GetTempPath(), "F402_XL_" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
         Dim main = MainWindow()
@@ -201,10 +227,13 @@ Public Class Jobs11_CalcReportsTests
     ' its path kept in the settings.
     <Fact>
     Public Sub CurrencyOperationsDatabase_WritesTheClientsOperations()
-        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «База ВО»", "@NAMER_FOR_LIST", "ООО «База ВО»")
-        Dim other = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Чужой»", "@NAMER_FOR_LIST", "ООО «Чужой»")
-        Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@N_SCHET", "40702840100000000015", "@KODOP", "10100", "@SUMP", 500D)
-        Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", other, "@N_SCHET", "40702840100000000099", "@KODOP", "10100", "@SUMP", 9D)
+        Dim client = SavedClient("ООО «База ВО»")
+        Dim other = SavedClient("ООО «Чужой»")
+        ' Each client's account as the account card (FrmEDIT_SCHET) saves it; the payment names the account by its id.
+        For Each c In {New With {.ID = client, .N = "40702840100000000015", .Kodop = "11100"}, New With {.ID = other, .N = "40702840100000000099", .Kodop = "10100"}}
+            Dim account = Insert(db.ConnectionString(), "SCHET_INSERT", "@SCHET_ID", "@RESIDENT_ID", c.ID, "@N_SCHET", c.N, "@D_OPEN", #1/15/2026#, "@KODV", "840", "@UID", BCCAS.Current.User.UID)
+            Payment(c.ID, "@SCHET_ID", account, "@KODOP", c.Kodop, "@SUMP", 500D, "@D_REFER", #3/10/2026#)
+        Next
         Dim folder = Path.Combine(Path.GetTempPath(), "DBVO_" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
         Dim main = MainWindow()
@@ -229,16 +258,18 @@ Public Class Jobs11_CalcReportsTests
             cells = workbook.Worksheet(1).CellsUsed().Select(Function(c) c.GetString()).ToList()
         End Using
         Directory.Delete(folder, True)
-        Assert.Contains("40702840100000000015", cells)
-        Assert.DoesNotContain("40702840100000000099", cells)
+        ' Told apart by their operation codes: the account number the real database joins from the payment's account
+        ' (DB_VAL_OPER_181I's N_SCHET by SCHET_ID) the stand-in does not join.
+        Assert.Contains("11100", cells)
+        Assert.DoesNotContain("10100", cells)
         Assert.Equal(book, GetPrivateIni(gAppName, "DB_VAL_OPER_EXCEL_PATH", gBCCASSETFileName))
     End Sub
 
     ' 11.37 Main information on an unregistered contract: the chosen client's contract reaches the report.
     <Fact>
     Public Sub UnregisteredContractReport_ShowsTheChosenContract()
-        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Без УК»", "@NAMER_FOR_LIST", "ООО «Без УК»")
-        Insert(db.ConnectionString(), "DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", client, "@N_KONTR", "НК-2026/5", "@D_KONTR", #3/2/2026#, "@VID_KONTR", "1")
+        Dim client = SavedClient("ООО «Без УК»")
+        Contract(client, "1", "НК-2026/5")
         Dim main = MainWindow()
         Using answers = New ModalAnswers().Answer(Of FrmDOGOVOR_NOUK_REPORT)(
             Sub(f)
@@ -263,7 +294,8 @@ Public Class Jobs11_CalcReportsTests
     ' периода» of the 0409664 forms opens it), «Добавить» a currency's balance; it is saved for that month and listed.
     <Fact>
     Public Sub F664OpeningBalances_AddsTheCurrencysBalanceForTheMonth()
-        Rows(db.ConnectionString(), "F664_TUNER_INSERT", "@YEAR", "2024", "@MONTH", "03", "@KVAL", "840", "@REST_BEGIN", 10D, "@TYPE_SCHET", DBNull.Value)
+        ' An earlier balance of the month, as the balance card (FrmTuner664D) saves it.
+        Rows(db.ConnectionString(), "F664_TUNER_INSERT", "@YEAR", "2024", "@MONTH", "03", "@KVAL", "840", "@REST_BEGIN", 10D, "@TYPE_SCHET", DBNull.Value, "@RC", 0)
         Dim listed = -1
         Dim main = MainWindow()
         Using answers = New ModalAnswers().
@@ -299,6 +331,8 @@ Public Class Jobs11_CalcReportsTests
     ' offered when the check finds the report not calculated).
     <Fact>
     Public Sub F402Report_ShowsTheMonthsLines()
+        ' What F402_CALC leaves for the month, seeded: the 0409402 figures are the real database's calculation
+        ' (verification.md section 4), which the stand-in does not make.
         Rows(db.ConnectionString(), "F402_ALL_INSERT", "@UID", BCCAS.Current.User.UID, "@YEAR", "2025", "@MONTH", "07", "@RAZDEL", "1",
              "@REGNB", "1000/0000", "@KOD_VAL", "156", "@SUM_VAL", 42D, "@NAMER", "ООО «Отчёт 402»")
         Dim main = MainWindow()
@@ -361,9 +395,9 @@ Public Class Jobs11_CalcReportsTests
     ' section I details, with the period.
     <Fact>
     Public Sub F664Details_ShowsThePaymentsOfTheChosenCode()
-        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Детали»", "@NAMER_FOR_LIST", "ООО «Детали»")
-        Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@KODOP", "11100", "@N_REFER", "ПП-664-11100")
-        Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@KODOP", "10100", "@N_REFER", "ПП-664-10100")
+        Dim client = SavedClient("ООО «Детали»")
+        Payment(client, "@KODOP", "11100", "@SUMP", 10D, "@D_REFER", #3/10/2026#, "@N_REFER", "ПП-664-11100")
+        Payment(client, "@KODOP", "10100", "@SUMP", 10D, "@D_REFER", #3/10/2026#, "@N_REFER", "ПП-664-10100")
         Dim main = MainWindow()
         Using answers = New ModalAnswers().Answer(Of Frm664DetailsCalc)(
             Sub(f)
@@ -394,7 +428,8 @@ Public Class Jobs11_CalcReportsTests
     Public Sub F664ExportToKliko_WritesTheCurrenciesOfThePeriod()
         Dim folder = Path.Combine(Path.GetTempPath(), "F664_KLIKO_" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
-        ' What the period calculation leaves: one currency of section I and its operation code.
+        ' What the period calculation leaves: one currency of section I and its operation code. Kept as seeded result rows:
+        ' the 0409664 figures are the real database's calculation (verification.md section 4), which the stand-in does not make.
         Rows(db.ConnectionString(), "F664_4_PERIOD_R1_INSERT", "@D_BEG", #3/1/2025#, "@D_END", #3/31/2025#, "@KVAL", "840", "@NAMEV", "Доллар США",
              "@REST_BEGIN", 100D, "@REST_END", 150D, "@TOTAL_SUM_OUT", 20D, "@TOTAL_SUM_IN", 70D)
         Rows(db.ConnectionString(), "F664_4_PERIOD_R1_KODOP_INSERT", "@D_BEG", #3/1/2025#, "@D_END", #3/31/2025#, "@KVAL", "840", "@KODOP", "11100",
@@ -461,7 +496,8 @@ Public Class Jobs11_CalcReportsTests
     Public Sub F402ExportToPtkPsd_WritesTheBanksCells()
         Dim folder = Path.Combine(Path.GetTempPath(), "F402_PTK_" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
-        ' What F402_EXPORT_PTK_PCD leaves for the bank and month: one cell of the report.
+        ' What F402_EXPORT_PTK_PCD leaves for the bank and month: one cell of the report. Kept as a seeded result row: the
+        ' 0409402 cells are the real database's calculation (verification.md section 4), which the stand-in does not make.
         Rows(db.ConnectionString(), "F402_PTK_PCD_INSERT", "@UID", BCCAS.Current.User.UID, "@YEAR", "2025", "@MONTH", "08", "@DATE_OTCH", #9/1/2025#,
              "@BIK", "044525000", "@KOD_ROW", "1", "@KOD_COLUMN", "3", "@DATA", "978")
         Dim protocols = gPathProtokol
@@ -498,8 +534,11 @@ Public Class Jobs11_CalcReportsTests
     ' linked violations and documents are laid out in the workbook shown.
     <Fact>
     Public Sub Violations173ToExcel_ListsTheClientsUK()
-        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Нарушения 173»", "@NAMER_FOR_LIST", "ООО «Нарушения 173»")
-        Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", "25010173/1000/0000/2/1", "@KVALK", "840")
+        Dim client = SavedClient("ООО «Нарушения 173»")
+        ' The UK as the UK card (FrmUK_Contract) registers it on a contract saved as its card saves it.
+        Dim saved = Contract(client, "2", "ИМП-173")
+        Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@NAMEB_OFORM", "АО «Банк»", "@D_PS", #2/1/2025#, "@N_PS", "25010173/1000/0000/2/1",
+               "@NAMER", "ООО «Нарушения 173»", "@DOG_ID", saved("DOG_ID"), "@DOG_NPP", saved("DOG_NPP"))
         Dim before = Directory.GetFiles(Path.GetTempPath(), "Книга*.xlsx").ToList()
         Dim main = MainWindow()
         Using answers = New ModalAnswers().Answer(Of FrmOTCHET_VIOLATIONS_173_19_1_EXCEL)(
