@@ -17,6 +17,8 @@ Public Class Jobs11_12LastTests
     <Fact>
     Public Sub F664Compare_ListsTheFixedPeriodAndComparesTheMarkedOne()
         Dim uid = BCCAS.Current.User.UID
+        ' The fixed period and the previous comparison are rows only the database makes (its 0409664 calculation and
+        ' F664_4_COMPARE_RESULTS_FILL; verification.md section 4): no window of the program enters them, so they are seeded.
         Rows(db.ConnectionString(), "F664_4_R1_FIX_INSERT", "@UID", uid, "@MARK", False, "@DATE_FIX", New Date(2024, 6, 3),
              "@YEAR", "2024", "@MONTH", "05", "@N_SET", "001", "@FIO", "Иванов И.И.", "@DEL_FLAG", False)
         Rows(db.ConnectionString(), "F664_4_COMPARE_RESULTS_INSERT", "@UID", uid, "@YEAR", "2024", "@MONTH", "04")
@@ -52,10 +54,15 @@ Public Class Jobs11_12LastTests
         Dim fileId = CInt(Date.Now.Ticks Mod 100000) + 700000
         Dim tail = (Date.Now.Ticks Mod 9000 + 1000).ToString()
         Dim es = "ON_GAS_" & tail & ".xml", other = "ON_GAS_" & tail & "_2.xml"
-        Rows(db.ConnectionString(), "U172_ES_DETAILS_INSERT", "@FILE_ID", fileId, "@RESIDENT_ID", 1, "@PS_ID", 1, "@N_PS", "24030001/1000/0000/1/1",
-             "@D_ES", #3/5/2024#, "@SIZE_ES", 2048, "@ND", es)
-        Rows(db.ConnectionString(), "U172_ES_DETAILS_INSERT", "@FILE_ID", fileId, "@RESIDENT_ID", 1, "@PS_ID", 2, "@N_PS", "24030002/1000/0000/1/1",
-             "@D_ES", #3/5/2024#, "@SIZE_ES", 1024, "@ND", other)
+        ' The client as its card (FrmRESIDENT) saves it and its two UK as the UK card (FrmUK_Contract) saves them; the
+        ' archive's two messages as the 172-У archive builder (Frm172U_ES_ARJ) records them.
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@TELEX", "", "@TYPE", "U", "@PR_REZ", "R", "@NAMER", "ООО «ГАС»",
+                            "@NAMER_S", "", "@INN", "", "@KSTR", "643", "@UID", BCCAS.Current.User.UID)
+        For Each m In {New With {.NPs = "24030001/1000/0000/1/1", .Size = 2048, .ND = es}, New With {.NPs = "24030002/1000/0000/1/1", .Size = 1024, .ND = other}}
+            Dim uk = Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@NAMEB_OFORM", "АО «Банк»", "@D_PS", #3/1/2024#, "@N_PS", m.NPs, "@NAMER", "ООО «ГАС»")
+            Rows(db.ConnectionString(), "U172_ES_DETAILS_INSERT", "@FILE_ID", fileId, "@RESIDENT_ID", client, "@PS_ID", uk, "@N_PS", m.NPs,
+                 "@D_ES", #3/5/2024#, "@D_ES_LAST_WRITE", #3/5/2024#, "@SIZE_ES", m.Size, "@ND", m.ND, "@RC", 0)
+        Next
         Dim kvitDir = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "kvit172_" & Guid.NewGuid().ToString("N"))).FullName
         Dim receipt = "FBK24030001_1000_0000_1_1_" & gBankRegNumber.Replace("/", "_") & tail
         File.WriteAllText(Path.Combine(kvitDir, receipt), "<?xml version=""1.0"" encoding=""utf-8""?><KVIT><ES>" & es & "</ES><REZ_ES>ЭС принято</REZ_ES>" &
