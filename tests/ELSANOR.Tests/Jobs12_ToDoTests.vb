@@ -10,6 +10,12 @@ Public Class Jobs12_ToDoTests
         Me.db = db
     End Sub
 
+    ''' <summary>A client as its card (FrmRESIDENT) saves it; the name the lists show is the database's.</summary>
+    Private Function SavedClient(name As String) As Integer
+        Return Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@TELEX", "", "@TYPE", "U", "@PR_REZ", "R", "@NAMER", name, "@NAMER_S", "",
+                      "@INN", "", "@KSTR", "643", "@UID", BCCAS.Current.User.UID)
+    End Function
+
     ' 12.10-12.22 Every letter/notification generator is behind the licence option UVED_RUB_VAL: with the licence
     ' options empty each item stops at the program's own warning and opens no generator.
     <Fact>
@@ -51,7 +57,7 @@ Public Class Jobs12_ToDoTests
     ' selection and the report is handed to the viewer.
     <Fact>
     Public Sub Residents12MR_SavesTheSelectionAndShowsTheReport()
-        Dim resident = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Мониторинг»", "@NAMER_FOR_LIST", "ООО «Мониторинг»")
+        Dim resident = SavedClient("ООО «Мониторинг»")
         Dim main = MainWindow()
         Using answers = New ModalAnswers().Answer(Of FrmRESIDENTS_12MR)(
             Sub(f)
@@ -79,8 +85,13 @@ Public Class Jobs12_ToDoTests
     ' 12.23 Журнал формирования уведомлений: the journal lists the generated notices and «Удалить все» clears them.
     <Fact>
     Public Sub NoticeJournal_ListsAndDeletesAll()
-        Rows(db.ConnectionString(), "UVED_RUB_LOG_INSERT", "@RESIDENT_ID", 1, "@UVED_ID", 501, "@OPL_ID", 7, "@DATE_MAKE", Date.Today,
-             "@TYPE_DOING", 2, "@NAMER", "ООО «Журнал»", "@FILE_NAME", "uved.doc", "@UID_NAME", "user")
+        ' A notice of a client's payment (client and payment as their cards save them), logged as the notice generator
+        ' (FrmUVED_RUB, behind a licence option here) logs it; the client's and user's names are the database's.
+        Dim client = SavedClient("ООО «Журнал»")
+        Dim payment = Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@NPP", 1, "@DIRECTION", 1, "@KODOP", "10100",
+                             "@VALP", "643", "@SUMP", 100D, "@D_REFER", Date.Today, "@N_REFER", "ПП-1", "@PRIZ_138", "2")
+        Rows(db.ConnectionString(), "UVED_RUB_LOG_INSERT", "@RESIDENT_ID", client, "@OPL_ID", payment, "@UID", BCCAS.Current.User.UID,
+             "@PRINT_FLAG", 1, "@FILE_FLAG", DBNull.Value, "@FILE_NAME", "uved.doc", "@RC", 0)
         Dim listed = -1
         Dim main = MainWindow()
         Using answers = New ModalAnswers().Answer(Of FrmUVED_RUB_LOG)(
@@ -138,7 +149,7 @@ Public Class Jobs12_ToDoTests
     ' 12.6 Контроль по 12-МР → Список ДТ с завышенной стоимостью: the chosen client goes to the report shown.
     <Fact>
     Public Sub DT12MR_ShowsTheReportForTheChosenClient()
-        Dim resident = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Импорт»", "@NAMER_FOR_LIST", "ООО «Импорт»")
+        Dim resident = SavedClient("ООО «Импорт»")
         Dim main = MainWindow()
         Using answers = New ModalAnswers().Answer(Of FrmDT_12MR)(
             Sub(f)
@@ -161,8 +172,12 @@ Public Class Jobs12_ToDoTests
     ' 12.8 Список контрактов, рекомендуемых к постановке на учёт: the client's contracts are shown in the report.
     <Fact>
     Public Sub ContractsForRegistration_ShowsTheClientsContracts()
-        Dim resident = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Контракт»", "@NAMER_FOR_LIST", "ООО «Контракт»")
-        Insert(db.ConnectionString(), "DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", resident, "@N_KONTR", "К-2026/77")
+        Dim resident = SavedClient("ООО «Контракт»")
+        ' The contract as its card (FrmDOGOVOR_Contract) saves it, with its counterparty as its card (FrmIn_PartnerD) saves it.
+        Dim partner = Insert(db.ConnectionString(), "IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", resident, "@NAMEP", "Partner GmbH", "@KODS", "276", "@TYPE", "1")
+        Rows(db.ConnectionString(), "DOGOVOR_INSERT", "@RESIDENT_ID", resident, "@VID_KONTR", "1", "@PARTNER_ID", partner, "@N_KONTR", "К-2026/77",
+             "@D_KONTR", #3/2/2026#, "@KVALK", "840", "@SUMK", 1000D, "@D_END", #12/31/2026#, "@UID", BCCAS.Current.User.UID,
+             "@DOG_ID_ORIGINAL", 0, "@DOG_ID", 0, "@DOG_NPP", 0, "@RC", 0)
         Dim main = MainWindow()
         Using answers = New ModalAnswers().Answer(Of FrmListDogovorForOpenPS)(
             Sub(f)
@@ -187,7 +202,7 @@ Public Class Jobs12_ToDoTests
     ' go to the warning report.
     <Fact>
     Public Sub Warning181_8_8_ShowsTheReportWithTheChosenTerm()
-        Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Срок»", "@NAMER_FOR_LIST", "ООО «Срок»")
+        SavedClient("ООО «Срок»")
         Dim main = MainWindow()
         Using answers = New ModalAnswers().Answer(Of FrmWARN_181_8_8)(
             Sub(f)
@@ -232,7 +247,7 @@ Public Class Jobs12_ToDoTests
     ' dates go to the warning report.
     <Fact>
     Public Sub Warning168T_ShowsTheReportForTheChosenLetter()
-        Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Письмо»", "@NAMER_FOR_LIST", "ООО «Письмо»")
+        SavedClient("ООО «Письмо»")
         Dim main = MainWindow()
         Using answers = New ModalAnswers().Answer(Of FrmWARN_168T)(
             Sub(f)
