@@ -42,8 +42,8 @@ Public Class Frm4512U_ESKR_JOURNAL_DETAILS
     Private Sub Frm4512_JOURNALD_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ' Disposing the page also removes it from TabFilter, leaving only the message and search
         ' pages.
-        TabNotVisible.Dispose()
         TabFilter.SelectedTab = TabCurEM
+        TabNotVisible.Dispose()
         With cmbStatus_Check
             .Items.Clear()
             .Items.Add("Отправлено (ожидает квитанции о принятии/непринятии)")
@@ -401,7 +401,7 @@ Public Class Frm4512U_ESKR_JOURNAL_DETAILS
         ' Reset first so that with no current row the paint handler skips repositioning.
         CurrentNPP_ID = 0
 
-        If GridDoc.CurrentRowIndex >= 0 Then
+        If GridDoc.CurrentRowIndex >= 0 And GridDocCount > 0 Then
             CurrentNPP_ID = GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "NPP_ID"))
 
             ' This is the inverse of the mapping in btnSave_Click: NULL selects index 0, code 1

@@ -44,8 +44,8 @@ Partial Public Class Frm788P_ES_JOURNAL_DETAILS
 	'#############################################################################
 	Private Sub Frm788P_JOURNALD_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 		' Only TabCurEM remains, so the filter tab control always shows the current message.
-		TabNotVisible.Dispose()
 		TabFilter.SelectedTab = TabCurEM
+		TabNotVisible.Dispose()
 		cmbStatus_Check.Items.Clear()
 		' Item order is part of the contract. Index 0 means NULL, 1 means "1" and 2 means "0" in
 		' FillFieldsCurEM and btnSave_Click. AutoFillStatusEM looks items up by exact text.
@@ -358,7 +358,7 @@ Partial Public Class Frm788P_ES_JOURNAL_DETAILS
 	Private Sub FillFieldsCurEM()
 		' Reset first so that an empty grid leaves no message id for Paint to restore.
 		CurrentNPP_ID = 0
-		If GridDoc.CurrentRowIndex >= 0 Then
+		If GridDoc.CurrentRowIndex >= 0 And GridDocCount > 0 Then
 			CurrentNPP_ID = GridDoc.Item(GridDoc.CurrentRowIndex, TSGrids.GetColNumberByName(ts, tsColumnsCount, "NPP_ID"))
 			' The combo box order is 0 pending (NULL), 1 rejected ("1"), 2 accepted ("0"). Any
 			' other STATUS_CHECK value leaves the previous selection in place.

@@ -58,8 +58,8 @@ Partial Public Class Frm788P_ZAPROS_JOURNAL_DETAILS
     Private Sub Frm788P_JOURNALD_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Disposing the empty first page removes it from TabFilter, leaving only the
         ' current-request tab.
-        Me.TabNotVisible.Dispose()
         TabFilter.SelectedTab = Me.TabCurEM
+        Me.TabNotVisible.Dispose()
 
         ' The item order is the index mapping used by FillFieldsCurEM and btnSave_Click: index 0
         ' saves NULL, 1 saves 1, 2 saves 0. AutoFillStatusEM finds items by exact text, so
@@ -414,7 +414,7 @@ Partial Public Class Frm788P_ZAPROS_JOURNAL_DETAILS
         ' 0 means no current request, and GridDoc_Paint skips repositioning for it.
         CurrentNPP_ID = 0
 
-        If GridDoc.CurrentRowIndex >= 0 Then
+        If GridDoc.CurrentRowIndex >= 0 And GridDocCount > 0 Then
             CurrentNPP_ID = CInt(GridDoc(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "NPP_ID")))
 
             ' NULL selects index 0, "0" selects index 2, and "1" selects index 1. Any other value

@@ -15,7 +15,7 @@ Public Class DocumentJobs
     ''' <summary>A new client (with an account) made current in a new main window.</summary>
     Public Sub New(db As DatabaseFixture)
         Me.db = db
-        ResidentID = Insert("RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Документы»", "@NAMER_FOR_LIST", "ООО «Документы»")
+        ResidentID = Insert("RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Документы»")
         Insert("SCHET_INSERT", "@SCHET_ID", "@RESIDENT_ID", ResidentID, "@N_SCHET", "40702840000000000001")
         FFrmMain = New FrmMainNew()
         FFrmMain.FFrmDebug = New FrmDebug()
@@ -37,6 +37,127 @@ Public Class DocumentJobs
             cmd.ExecuteNonQuery()
             Return CInt(cmd.Parameters(key).Value)
         End Using
+    End Function
+
+    ''' <summary>A counterparty of the client, as its card (FrmIn_PartnerD) saves it.</summary>
+    Public Function AddPartner(Optional name As String = "Lieferant GmbH") As Integer
+        Return Insert("IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", ResidentID, "@NAMEP", name, "@KODS", "276", "@TYPE", "1")
+    End Function
+
+    ''' <summary>
+    ''' A contract (credit: a credit agreement) of 1000 USD from 10.01.2024 to 31.12.2025 with the client's first
+    ''' counterparty, entered in its card from the contract list's «Добавить»; returns its DOG_ID.
+    ''' </summary>
+    Public Function AddContract(nKontr As String, Optional credit As Boolean = False) As Integer
+        If Rows("IN_PART_SELECT", "@RESIDENT_ID", ResidentID).Rows.Count = 0 Then AddPartner()
+        Dim frm = Open(Of FrmMDI_DOGOVOR)(MDI.MDIForm.Dogovor)
+        Dim enter = Sub(partners As ComboBox, number As TextBox, dated As TextBox, currency As ComboBox, sum As TextBox, ends As TextBox)
+                        partners.SelectedIndex = 0
+                        number.Text = nKontr
+                        dated.Text = "10.01.2024"
+                        currency.SelectedIndex = currency.FindStringExact("840")
+                        sum.Text = "1000"
+                        ends.Text = "31.12.2025"
+                    End Sub
+        Using answers As New ModalAnswers()
+            answers.Answer(Of FrmDOGOVOR_Contract)(Sub(d)
+                                                       enter(d.cmbListInPartner, d.tbN_KONTR, d.tbD_KONTR, d.cmbKVALK, d.tbSUMK, d.tbD_END)
+                                                       d.btnSave.PerformClick()
+                                                   End Sub)
+            answers.Answer(Of FrmDOGOVOR_Credit)(Sub(d)
+                                                     enter(d.cmbListInPartner, d.tbN_KONTR, d.tbD_KONTR, d.cmbKVALK, d.tbSUMK, d.tbD_END)
+                                                     d.cmbF2_R3_G10.SelectedIndex = 0
+                                                     d.btnSave.PerformClick()
+                                                 End Sub)
+            frm.Add(Not credit)
+            Assert.True(answers.Texts.Count = 1 AndAlso answers.Texts(0).Contains("добавлен"), String.Join(" | ", answers.Texts))
+        End Using
+        Return CInt(Rows("DOGOVOR_SELECT_LAST_NPP", "@RESIDENT_ID", ResidentID).Rows.Cast(Of DataRow).Single(Function(r) CStr(r("N_KONTR")) = nKontr)("DOG_ID"))
+    End Function
+
+    ''' <summary>
+    ''' A UK of the 181-И form registered on a new contract (credit: a credit agreement) in its card from the UK list's
+    ''' «Добавить»: the client a legal entity (as its card saves it), the kind, the client's sign, the way and date the
+    ''' documents came and the contract chosen; returns its PS_ID.
+    ''' </summary>
+    Public Function RegisterUK(Optional credit As Boolean = False) As Integer
+        Rows("RESIDENTS_UPDATE", "@RESIDENT_ID", ResidentID, "@TYPE", "U", "@DGR", New Date(2010, 1, 15), "@OGRN", "1027700000001", "@INN", "7700000001", "@KPP", "770001001")
+        AddContract(If(credit, "КД-", "К-") & (Rows("DOGOVOR_SELECT_LAST_NPP", "@RESIDENT_ID", ResidentID).Rows.Count + 1), credit)
+        Dim frm = Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+        Dim fill = Sub(card As Form)
+                       Jobs06_UkMoreTests.OnCard(card, Sub()
+                                                           Jobs06_UkMoreTests.Pick(card, "cmbContractCode", If(credit, "5", "1"))
+                                                           Jobs06_UkMoreTests.Pick(card, "cmbPR_RES", "1")
+                                                           Jobs06_UkMoreTests.Pick(card, "cmbTYPE_DOC_PRED", "2")
+                                                           Jobs06_UkMoreTests.Field(card, "tbDATE_DOC_PRED").Text = Common.gBaseDate.ToString("dd.MM.yyyy")
+                                                           Jobs06_UkMoreTests.WhenOpen(Of FrmDogovorSelection)(Sub(f) Handler(f, "btnSelect_Click", f, EventArgs.Empty))
+                                                           Handler(card, "btnDogovorSelect_Click", card, EventArgs.Empty)
+                                                           Handler(card, "btnSave_Click", card, EventArgs.Empty)
+                                                       End Sub)
+                   End Sub
+        If credit Then Driving(Of FrmUK_Credit)(Sub() frm.Add(False), fill, DialogResult.Yes) Else Driving(Of FrmUK_Contract)(Sub() frm.Add(True), fill, DialogResult.Yes)
+        Assert.True(Messages.Last().StartsWith("Информация о постановке на учёт"), String.Join(" | ", Messages))
+        Messages.Clear()
+        Return Rows("UK_SELECT", "@RESIDENT_ID", ResidentID).Rows.Cast(Of DataRow).Max(Function(r) CInt(r("PS_ID")))
+    End Function
+
+    ''' <summary>
+    ''' A currency operation (181-И, code 10100, credited, in USD, notice and contract К-7) entered as a new certificate
+    ''' in its card from the operation list's «Добавить»; returns its VO_ID.
+    ''' </summary>
+    Public Function AddOperation(nUved As String, sum As String) As Integer
+        Dim frm = Open(Of FrmMDI_VO)(MDI.MDIForm.VO)
+        Using answers = New ModalAnswers() With {.Yes = True}
+            answers.Answer(Of FrmSPR_VAL_OPRD_181I)(
+                Sub(d)
+                    d.tbD_PRED.Text = "02.04.2024"
+                    d.cmbDIRECTION.SelectedIndex = d.cmbDIRECTION.FindString("1")
+                    d.tbN_UVED.Text = nUved
+                    d.tbD_UVED.Text = "01.04.2024"
+                    d.tbD_SPR.Text = "01.04.2024"
+                    d.cmbKODOP.SelectedIndex = d.cmbKODOP.FindStringExact("10100")
+                    d.cmbVALP.Text = "840"
+                    d.tbSUMP.Text = sum
+                    d.cmbVALK.Text = "840"
+                    d.tbSUMK.Text = sum
+                    d.tbN_DOG.Text = "К-7"
+                    d.tbD_DOG.Text = "10.01.2024"
+                    d.cmbPR_PRED_DOC.SelectedIndex = 4
+                    d.cmdAdd.PerformClick()
+                End Sub)
+            frm.Add("2")
+            Assert.True(answers.Texts.Count = 1 AndAlso answers.Texts(0).Contains("Справка добавлена."), String.Join(" | ", answers.Texts))
+        End Using
+        Return Rows("SPR_VAL_OPR_SELECT_VO", "@RESIDENT_ID", ResidentID).Rows.Cast(Of DataRow).Max(Function(r) CInt(r("VO_ID")))
+    End Function
+
+    ''' <summary>
+    ''' A confirming document (181-И, code 02_3, from Germany, of the given currencies and sums) of the UK entered as a new
+    ''' certificate in its card from the certificate list's «Добавить»; returns its PD_ID.
+    ''' </summary>
+    Public Function AddDocument(ps As Integer, nDoc As String, sum As String, Optional valk As String = "840", Optional sumk As String = Nothing) As Integer
+        Dim frm = Open(Of FrmMDI_SPD)(MDI.MDIForm.SPD)
+        Using answers = New ModalAnswers() With {.Yes = True}
+            answers.Answer(Of FrmSPR_CONFIRMD_181I)(
+                Sub(d)
+                    d.cmbUK.SelectedValue = ps
+                    d.tbD_PRED.Text = "02.05.2024"
+                    d.tbD_DOC.Text = "01.05.2024"
+                    d.tbN_GTD.Text = nDoc
+                    d.cmbKODD.SelectedIndex = d.cmbKODD.FindString("02_3")
+                    d.cmbPRIZ_POST.SelectedIndex = 0
+                    d.cmbKODS.SelectedIndex = d.cmbKODS.FindString("276")
+                    d.cmbVALP.Text = "840"
+                    d.tbSUMP.Text = sum
+                    d.cmbVALK.Text = valk
+                    d.tbSUMK.Text = If(sumk, sum)
+                    d.cmdAdd.PerformClick()
+                End Sub)
+            frm.Add("2")
+            Assert.True(answers.Texts.Count >= 1 AndAlso answers.Texts(0).Contains("Справка добавлена."), String.Join(" | ", answers.Texts))
+        End Using
+        frm.Dispose() ' the list window closed, as the user leaves it
+        Return Rows("SPR_CONFIRM_SELECT_PD_181I", "@RESIDENT_ID", ResidentID).Rows.Cast(Of DataRow).Max(Function(r) CInt(r("PD_ID")))
     End Function
 
     ''' <summary>The rows a procedure answers, read as the program reads them.</summary>

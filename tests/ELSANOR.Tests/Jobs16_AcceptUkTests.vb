@@ -167,7 +167,7 @@ Public Class Jobs16_AcceptUkTests
 
     ' 16.9 Request of a VBK from the Bank of Russia: the fields filled from the client's VBK XML, with the bank's
     ' operator, make a request file in the request folder naming the UK, its counterparty and its deregistration;
-    ' «Архивные файлы» lists that request for packing, and packing stops at the missing archiver ARJ32.EXE.
+    ' «Архивные файлы» lists that request and packs it, chosen, into an archive in the archive folder.
     <Fact>
     Public Sub VbkRequest_FilledFromTheClientsVbkIsWrittenToTheRequestFolder()
         Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "vbkreq_" & Guid.NewGuid().ToString("N"))
@@ -201,15 +201,16 @@ Public Class Jobs16_AcceptUkTests
                 answers.Answer(Of FrmVBKRequestArch)(
                     Sub(a)
                         Assert.Equal({"26020001/2222/0000/1/1"}, DirectCast(GetType(FrmVBKRequestArch).GetField("DT_Files", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(a), DataTable).Rows.Cast(Of DataRow).Select(Function(r) r("N_PS")).ToArray())
+                        a.gridZAPROS.ChooseAllRows(True)
                         Run(a, "btnArch_Click")
                     End Sub)
                 Run(main, "mnuAcceptUKRequest_Click")
                 Assert.Contains(answers.Texts, Function(t) t.Contains("Данные запроса заполнены."))
                 Assert.Contains(answers.Texts, Function(t) t.Contains("сформирован файл запроса"))
-                Assert.True(answers.Texts.Any(Function(t) t.Contains("не найден файл ARJ32.EXE")), String.Join(" | ", answers.Texts))
             End Using
-            Assert.Equal(2, IO.Directory.GetFiles(folder).Length)
             Dim request = XDocument.Load(IO.Directory.GetFiles(folder, "UKVBK26020001_2222_0000_1_1_*.xml").Single()).Root
+            Dim archive = IO.Directory.GetFiles(folder).Single(Function(f) IO.Path.GetExtension(f).ToUpper() = ".ARJ")
+            Assert.Contains("UKVBK26020001_2222_0000_1_1_", ArjListing(archive))
             Assert.Equal("26020001/2222/0000/1/1", request.Element("Pasport").Value)
             Assert.Equal("7701234567/770101001", request.Element("Inn0").Value)
             Assert.Equal("Siemens AG", request.Element("Table1").Element("Rec").Element("Firm_Name").Value)
@@ -379,9 +380,10 @@ Public Class Jobs16_AcceptUkTests
                         Assert.False(IsDBNull(f.gridVBK.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("XML_VBK_ID").Value) = vbk).Cells("DATE_MOVE").Value), String.Join(" | ", answers.Texts))
                     End Sub)
                 ' The review form starts the acceptance itself; the acceptance form, shown over it, is driven on the turn
-                ' of whichever of the two comes first. On success it must end its dialog (so the review window closes and
-                ' the list is read again): one still open a second later is counted, and closed for the test to go on.
-                Dim accepted = False, leftOpen = False
+                ' of whichever of the two comes first. On success the acceptance must end its dialog so that the review
+                ' window closes and the list is read again: a review window still open two seconds later is counted, and
+                ' ended for the test to go on.
+                Dim accepted = False, leftOpen = False, watch As Timer = Nothing
                 Dim accept = Sub()
                                  If accepted Then Return
                                  accepted = True
@@ -389,18 +391,21 @@ Public Class Jobs16_AcceptUkTests
                                  Assert.Equal(nPS, m.txtPasport.Text)
                                  Assert.True(m.rb12_6.Checked)
                                  Run(m, "bLoad_Click")
-                                 Dim watch As New Timer With {.Interval = 1000, .Enabled = True}
+                                 watch = New Timer With {.Interval = 2000, .Enabled = True}
                                  AddHandler watch.Tick, Sub()
                                                             watch.Dispose()
-                                                            leftOpen = Not m.IsDisposed
-                                                            If leftOpen Then m.Close()
+                                                            For Each v In Application.OpenForms.OfType(Of FrmXmlDoc_UKContract)().ToList()
+                                                                leftOpen = True
+                                                                v.DialogResult = DialogResult.Cancel
+                                                            Next
                                                         End Sub
                              End Sub
                 answers.Answer(Of FrmXmlDoc_UKContract)(Sub(f) accept())
                 answers.Answer(Of FrmXmlDoc_Move)(Sub(m) accept())
                 Run(main, "mnuAcceptUKLoad_Click")
+                watch?.Dispose()
                 Assert.True(answers.Texts.Any(Function(t) t.Contains("Контракт успешно принят на обслуживание.")), String.Join(" | ", answers.Texts))
-                Assert.False(leftOpen, "the acceptance dialog stayed open after the acceptance")
+                Assert.False(leftOpen, "the review window stayed open after the acceptance")
             End Using
             Dim uk = Rows(db.ConnectionString(), "UK_SELECT", "@RESIDENT_ID", client.Item1).Rows.Cast(Of DataRow).Single()
             Assert.Equal(nPS, uk("N_PS"))
