@@ -26,10 +26,23 @@ Public Class Jobs10_ECopiesTests
         Return Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@TYPE", "U", "@NAMER", name, "@NAMER_FOR_LIST", name)
     End Function
 
-    ''' <summary>An e-copy of the client's card stored in the database, as the edit form saves it.</summary>
-    Private Function StoredCopy(client As Integer, fileName As String, content As Byte()) As Integer
-        Return Insert(db.ConnectionString(), "GRAFIC_FILES_INSERT", "@FILES_ID", "@RESIDENT_ID", client, "@TYPE_DOC", "RESIDENTS",
-                      "@TYPE_SAVE", 2, "@NAME_FILE", fileName, "@PIC", content, "@EXTENSION", "TXT", "@NAME_DOC", "Устав")
+    ''' <summary>A file added from the card of the register («Добавить»), stored in the database; its new FILES_ID.</summary>
+    Private Shared Function Attached(register As FrmMDI_GRAFIC_FILES, fileName As String, content As Byte()) As Integer
+        Dim before = Listed(register)
+        Dim file = Path.Combine(Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "copy_" & Guid.NewGuid().ToString("N"))).FullName, fileName)
+        IO.File.WriteAllBytes(file, content)
+        Using answers = New ModalAnswers().Answer(Of FrmGRAFIC_FILESD_NEW)(
+            Sub(f)
+                f.rbSaveFile.Checked = True
+                f.tbPATH.Text = file
+                f.cmbEXTENSION.Text = "TXT"
+                f.cmbNAME_DOC.Text = "Устав"
+                f.buttonSave.PerformClick()
+            End Sub)
+            register.Add()
+        End Using
+        Directory.Delete(Path.GetDirectoryName(file), True)
+        Return Listed(register).Except(before).Single()
     End Function
 
     Private Shared Function Listed(register As FrmMDI_GRAFIC_FILES) As List(Of Integer)
@@ -41,11 +54,11 @@ Public Class Jobs10_ECopiesTests
     Public Sub Browse_ListsTheCopiesOfTheCurrentClient()
         Dim mine = Client("ООО «Копии»")
         Dim other = Client("ООО «Чужие копии»")
-        Dim copy = StoredCopy(mine, "устав.txt", {1, 2, 3})
-        StoredCopy(other, "чужой.txt", {4})
         Dim main = MainWindow()
         Try
+            Attached(CopiesOf(main, other), "чужой.txt", {4})
             Dim register = CopiesOf(main, mine)
+            Dim copy = Attached(register, "устав.txt", {1, 2, 3})
             Assert.Equal({copy}, Listed(register).ToArray())
         Finally
             CloseMainWindow()
@@ -122,15 +135,15 @@ Public Class Jobs10_ECopiesTests
         Assert.Equal(Text.Encoding.UTF8.GetBytes("акт сверки"), DirectCast(stored("PIC"), Byte()))
     End Sub
 
-    ' 10.3 «Просмотр»: a copy stored in the database is written to the temporary folder and handed to the viewer.
+    ' 10.3 «Просмотр»: a copy added to the database is written to the temporary folder and handed to the viewer.
     <Fact>
     Public Sub View_WritesTheStoredFileForTheViewer()
         Dim mine = Client("ООО «Просмотр»")
         Dim name = "выписка_" & Guid.NewGuid().ToString("N") & ".txt"
-        StoredCopy(mine, name, Text.Encoding.UTF8.GetBytes("выписка"))
         Dim main = MainWindow()
         Try
             Dim register = CopiesOf(main, mine)
+            Attached(register, name, Text.Encoding.UTF8.GetBytes("выписка"))
             Using answers As New ModalAnswers()
                 register.View()
             End Using
@@ -145,10 +158,11 @@ Public Class Jobs10_ECopiesTests
     <Fact>
     Public Sub Delete_RemovesTheCopy()
         Dim mine = Client("ООО «Удаление копии»")
-        Dim copy = StoredCopy(mine, "лишний.txt", {9})
+        Dim copy As Integer
         Dim main = MainWindow()
         Try
             Dim register = CopiesOf(main, mine)
+            copy = Attached(register, "лишний.txt", {9})
             Assert.Equal({copy}, Listed(register).ToArray())
             Using answers As New ModalAnswers With {.Yes = True}
                 register.Delete()
