@@ -402,16 +402,18 @@ Public Class Jobs14_FtsTests
     End Sub
 
     ' 14.14 211-П: Приём справок / квитанций из ФНС России: a certificate of the FNS about an account abroad is read
-    ' into its query, and the file is moved into the dated subfolder.
+    ' into the query made for it, and the file is moved into the dated subfolder.
     <Fact>
     Public Sub FnsCertificates_AreTakenIntoTheirQueries()
         ReadBCCASSET()
         Dim replies = NewFolder("fns_")
-        Dim esId = Insert(db.ConnectionString(), "PR211_INSERT", "@ES_ID", "@ES_YEAR", "2024", "@ES_D_CREATE", #2/1/2024#, "@N_SCHET", "DE89370400440532013000")
-        Dim name = "ZAS1" & Common.gBankBIK.Substring(2, 7) & "_996520240201_" & esId.ToString("000000") & ".txt"
-        Dim reply = String.Join(vbCrLf, "ИдФайл:F1", "ТелОтпр:100", "ДолжнОтпр:Инспектор", "ФамОтпр:Петрова", "НомЗапр:2024_" & esId,
-                                "ДатаЗапр:01.02.2024", "ИННКО:" & BCCAS.Current.Bank.INN, "КППКО:" & BCCAS.Current.Bank.KPP, "РегНомКО:1000", "НомФ:0",
-                                "НомСпр:15", "ДатаСпр:05.02.2024", "КодНалич:1", "===") & vbCrLf
+        Dim made = FnsQuery(NewFolder("zap211_"), "DE" & Guid.NewGuid().ToString("N").Substring(0, 6) & "0532013000")
+        Dim esId = CInt(made("ES_ID"))
+        Dim asked = CDate(made("ES_D_CREATE"))
+        Dim name = "ZAS1" & Common.gBankBIK.Substring(2, 7) & "_9965" & asked.ToString("yyyyMMdd") & "_" & esId.ToString("000000") & ".txt"
+        Dim reply = String.Join(vbCrLf, "ИдФайл:F1", "ТелОтпр:100", "ДолжнОтпр:Инспектор", "ФамОтпр:Петрова", "НомЗапр:" & made("ES_YEAR").ToString() & "_" & esId,
+                                "ДатаЗапр:" & asked.ToString("dd.MM.yyyy"), "ИННКО:" & BCCAS.Current.Bank.INN, "КППКО:" & BCCAS.Current.Bank.KPP, "РегНомКО:1000", "НомФ:0",
+                                "НомСпр:15", "ДатаСпр:" & asked.ToString("dd.MM.yyyy"), "КодНалич:1", "===") & vbCrLf
         File.WriteAllText(Path.Combine(replies, name), reply, Text.Encoding.GetEncoding(866))
         Dim main = MainWindow()
         Dim kept = Common.gPathFromFNS211PR
@@ -709,16 +711,14 @@ Public Class Jobs14_FtsTests
         Assert.Equal(before, Rows(db.ConnectionString(), "U172_ES_SELECT").Rows.Count)
     End Sub
 
-    ' 14.11 211-П: Формирование электронных сообщений: a query to the FNS about the client's account abroad is written
-    ' into the folder and registered.
-    <Fact>
-    Public Sub FnsQueries_AreWrittenAndRegistered()
-        ReadBCCASSET()
-        Dim zapDir = NewFolder("zap211_")
-        Dim tag = Guid.NewGuid().ToString("N").Substring(0, 6)
-        Dim client = "ООО «Счёт " & tag & "»"
+    ''' <summary>
+    ''' A query to the FNS about the client's account abroad, built in 211-П «Формирование электронных сообщений» into the
+    ''' folder given: the client and its account as their cards save them, the account chosen and the query made. Its
+    ''' PR211 row.
+    ''' </summary>
+    Private Function FnsQuery(zapDir As String, account As String, Optional texts As List(Of String) = Nothing) As DataRow
+        Dim client = "ООО «Счёт " & account.Substring(2, 6) & "»"
         Dim resident = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", client, "@NAMER_FOR_LIST", client)
-        Dim account = "DE" & tag & "0440532013000"
         Dim schet = Insert(db.ConnectionString(), "ZARUBEZH_SCHET_INSERT", "@SCHET_ID", "@RESIDENT_ID", resident, "@NAMER", client, "@INN", "7701234567",
                            "@OGRN", "1027700000000", "@N_SCHET", account, "@KODS", "276", "@NAMEB", "Deutsche Bank AG", "@SWIFT", "DEUTDEFFXXX",
                            "@D_OPEN", #1/15/2024#, "@IS_ES", 2)
@@ -737,13 +737,25 @@ Public Class Jobs14_FtsTests
                     f.btnMakeZapros.PerformClick()
                 End Sub)
                 Run(main, "mnu211Pr_ES_Click")
-                Assert.Contains(answers.Texts, Function(t) t.Contains("Сформированы электронные сообщения"))
+                If texts IsNot Nothing Then texts.AddRange(answers.Texts)
             End Using
         Finally
             CloseMainWindow()
             Common.gPathToFNS211PR = kept
         End Try
-        Dim query = Rows(db.ConnectionString(), "PR211_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("SCHET_ID").ToString() = CStr(schet))
+        Return Rows(db.ConnectionString(), "PR211_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("SCHET_ID").ToString() = CStr(schet))
+    End Function
+
+    ' 14.11 211-П: Формирование электронных сообщений: a query to the FNS about the client's account abroad is written
+    ' into the folder and registered.
+    <Fact>
+    Public Sub FnsQueries_AreWrittenAndRegistered()
+        ReadBCCASSET()
+        Dim zapDir = NewFolder("zap211_")
+        Dim account = "DE" & Guid.NewGuid().ToString("N").Substring(0, 6) & "0440532013000"
+        Dim texts As New List(Of String)
+        Dim query = FnsQuery(zapDir, account, texts)
+        Assert.Contains(texts, Function(t) t.Contains("Сформированы электронные сообщения"))
         Dim written = File.ReadAllText(Path.Combine(zapDir, query("ES_FILENAME").ToString() & ".txt"), Text.Encoding.GetEncoding(866))
         Assert.Contains("ТипИнф:ЗАПРОСБАНКА" & vbCrLf, written)
         Assert.Contains("НомЗапр:" & query("ES_YEAR").ToString() & "_" & query("ES_ID").ToString() & vbCrLf, written)
