@@ -114,6 +114,7 @@ Public Class SqlStore
             If name = "XML_VBK_CONTRACT_IMPORT" OrElse name = "XML_VBK_CREDIT_IMPORT" Then Return ImportVbk(args)
             If name = "GTD_INSERT" Then Return GtdInsert(args)
             If name = "U172_INFO_CHECK_COMPLIANCE" Then Return GasPaymentCheck(args)
+            If name.EndsWith("_LOG_USERS_SELECT") Then Return LogUsers(name.Substring(0, name.Length - "_USERS_SELECT".Length), args)
             If Text.RegularExpressions.Regex.IsMatch(name, "^F664_4_R\d_EXPORT") AndAlso procs.ContainsKey(name) AndAlso procs(name).Table = "" Then Return FiguresNotKept(procs(name))
             If name = "VBK_LIST_TO_CB_S102" Then Return ClosedUksToSend(args)
             ' A VBK logged as sent to the Bank of Russia is stamped with the time it was logged.
@@ -1303,6 +1304,25 @@ Public Class SqlStore
             Return res
         End If
         Return Nothing
+    End Function
+
+    ''' <summary>*_LOG_USERS_SELECT (the journals of letters and notices made): the users who made the bank's records of the
+    ''' journal (its table *_LOG, by UID), each once, by name (UID_NAME from USERS).</summary>
+    Private Function LogUsers(logTable As String, args As List(Of SqlArg)) As CallResult
+        Dim bank = Normal(args.First(Function(a) a.Name.Equals("BANK_ID", StringComparison.OrdinalIgnoreCase)).Value)
+        Dim log As Table = Nothing, users As Table = Nothing
+        If Not tables.TryGetValue(logTable, log) Then log = New Table()
+        tables.TryGetValue("USERS", users)
+        Dim res As New CallResult()
+        Dim rs As New ResultSet()
+        rs.Columns.AddRange({"UID", "UID_NAME"})
+        For Each uid In log.Rows.Where(Function(r) TypeOf Cell(r, "BANK_ID") Is DBNull OrElse Normal(Cell(r, "BANK_ID")) = bank).Select(Function(r) Cell(r, "UID")).
+                Where(Function(v) Not TypeOf v Is DBNull).GroupBy(Function(v) Normal(v)).Select(Function(g) g.First())
+            Dim user = If(users Is Nothing, Nothing, users.Rows.FirstOrDefault(Function(u) Normal(Cell(u, "UID")) = Normal(uid)))
+            rs.Rows.Add(New Object() {uid, If(user Is Nothing, DBNull.Value, Cell(user, "NAME"))})
+        Next
+        res.Sets.Add(rs)
+        Return res
     End Function
 
     ''' <summary>U172_INFO_CHECK_COMPLIANCE: the check of a UK's payments for gas (172-У): @INFO_RESULT 1 when the UK @PS_ID
