@@ -1447,9 +1447,12 @@ Public Class SqlStore
         Return row("DOG_ID")
     End Function
 
-    ''' <summary>A key or number column (*_ID, NPP) kept as int when the program passes its text (SQL Server converts).</summary>
+    ''' <summary>A key or number column (*_ID, NPP) kept as int when the program passes its text, a sum (SUM*) as decimal
+    ''' when it passes a whole number or text (SQL Server converts to the column's type).</summary>
     Private Shared Function Typed(column As String, v As Object) As Object
-        Dim n As Integer
+        Dim n As Integer, d As Decimal
+        If column.StartsWith("SUM", StringComparison.OrdinalIgnoreCase) AndAlso (TypeOf v Is String OrElse TypeOf v Is Integer OrElse TypeOf v Is Long OrElse TypeOf v Is Double) AndAlso
+           Decimal.TryParse(TdsType.ToText(v).Trim(), NumberStyles.Float, CultureInfo.InvariantCulture, d) Then Return d
         If TypeOf v Is String AndAlso (column.EndsWith("_ID", StringComparison.OrdinalIgnoreCase) OrElse column.Equals("NPP", StringComparison.OrdinalIgnoreCase)) AndAlso
            Integer.TryParse(DirectCast(v, String).Trim(), NumberStyles.None, CultureInfo.InvariantCulture, n) Then Return n
         Return v
@@ -1475,7 +1478,7 @@ Public Class SqlStore
 
     ''' <summary>A column a row does not keep that the selecting procedures join: names by code (types of clients, of
     ''' counterparties and of accounts, countries, currencies, the client's residence), the row's short name for lists, the
-    ''' counterparty's name and country, a UK's contract columns, the last version of a contract (LAST_DOG_NPP) and
+    ''' counterparty's name and country, a UK's contract columns, a group's number of clients (RESIDENTS_COUNT), the last version of a contract (LAST_DOG_NPP) and
     ''' whether its kind is a contract's (IS_CONTRACT: 1, a credit agreement's 0; a UK's from its contract, else from the
     ''' kind digit of its number); any other is NULL (RC 0, messages empty).</summary>
     Private Function Joined(column As String, r As Dictionary(Of String, Object)) As Object
@@ -1510,6 +1513,9 @@ Public Class SqlStore
                 Return Lookup("IN_PART", "PARTNER_ID", Value(r, "PARTNER_ID"), column)
             Case "F2_R3_G10___F2_R3_1_G9"
                 Return Value(r, "F2_R3_G10")
+            Case "RESIDENTS_COUNT", "RESIDENTS_COUNT_NSET"
+                Dim members As Table = Nothing
+                Return If(tables.TryGetValue("RESIDENTS_GROUPS", members), members.Rows.Where(Function(x) Normal(Cell(x, "GROUP_ID")) = Normal(Cell(r, "GROUP_ID"))).Count(), 0)
         End Select
         If ContractColumns.Contains(column.ToUpperInvariant()) AndAlso r.ContainsKey("PS_ID") AndAlso Not TypeOf Cell(r, "DOG_ID") Is DBNull Then
             Dim t As Table = Nothing

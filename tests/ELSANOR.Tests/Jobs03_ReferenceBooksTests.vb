@@ -88,6 +88,7 @@ Public Class Jobs03_ReferenceBooksTests
         End Try
         Dim saved = Named("RESIDENTS_GROUP_SELECT_181", "GROUP_NAME", "Экспортёры")
         Assert.Single(saved)
+        Assert.Equal(0, CInt(saved(0)("RESIDENTS_COUNT")))
     End Sub
 
     ' 3.6 Клиенты Банка → Уполномоченные лица: a signatory of the current client.

@@ -97,6 +97,7 @@ Public Class Jobs05_06_ContractChainTests
                                                               DocumentJobs.Handler(card, "btnSave_Click", card, EventArgs.Empty)
                                                           End Sub), DialogResult.Yes)
             Assert.Equal("Информация о постановке на учёт контракта добавлена в базу данных.", jobs.Messages.Last())
+            Assert.DoesNotContain(jobs.Messages, Function(m) m.Contains("повышенным уровнем риска"))
             uk = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
             Assert.Equal({"К-100"}, Cells(uk.Table, "N_KONTR"))
             DocumentJobs.Handler(uk, "DocumentsContextMenu_Opening", uk.DocumentsContextMenu, New ComponentModel.CancelEventArgs())

@@ -133,9 +133,9 @@ Public Class DocumentJobs
 
     ''' <summary>
     ''' A confirming document (181-И, code 02_3, from Germany, of the given currencies and sums) of the UK entered as a new
-    ''' certificate in its card from the certificate list's «Добавить»; returns its PD_ID.
+    ''' certificate in its card from the certificate list's «Добавить» (notCalc: not counted in the totals); returns its PD_ID.
     ''' </summary>
-    Public Function AddDocument(ps As Integer, nDoc As String, sum As String, Optional valk As String = "840", Optional sumk As String = Nothing) As Integer
+    Public Function AddDocument(ps As Integer, nDoc As String, sum As String, Optional valk As String = "840", Optional sumk As String = Nothing, Optional notCalc As Boolean = False) As Integer
         Dim frm = Open(Of FrmMDI_SPD)(MDI.MDIForm.SPD)
         Using answers = New ModalAnswers() With {.Yes = True}
             answers.Answer(Of FrmSPR_CONFIRMD_181I)(
@@ -151,6 +151,7 @@ Public Class DocumentJobs
                     d.tbSUMP.Text = sum
                     d.cmbVALK.Text = valk
                     d.tbSUMK.Text = If(sumk, sum)
+                    d.chkPR_NOT_CALC.Checked = notCalc
                     d.cmdAdd.PerformClick()
                 End Sub)
             frm.Add("2")
@@ -158,6 +159,38 @@ Public Class DocumentJobs
         End Using
         frm.Dispose() ' the list window closed, as the user leaves it
         Return Rows("SPR_CONFIRM_SELECT_PD_181I", "@RESIDENT_ID", ResidentID).Rows.Cast(Of DataRow).Max(Function(r) CInt(r("PD_ID")))
+    End Function
+
+    ''' <summary>
+    ''' A payment (181-И, country 840, without a UK) entered in the payment card from the payment list's «Добавить»;
+    ''' returns its OPL_ID.
+    ''' </summary>
+    Public Function AddPayment(sum As String, Optional direction As String = "1", Optional kodop As String = "10100", Optional valp As String = "840",
+                               Optional valk As String = "840", Optional sumk As String = Nothing, Optional dRefer As String = "04.03.2024") As Integer
+        Dim frm = Open(Of FrmMDI_OPLATA)(MDI.MDIForm.Oplata)
+        Dim find = Function(f As Form, name As String) f.Controls.Find(name, True).Single()
+        Dim pick = Sub(f As Form, name As String, text As String)
+                       Dim c = DirectCast(find(f, name), ComboBox)
+                       c.SelectedIndex = c.FindString(text)
+                   End Sub
+        Using answers = New ModalAnswers With {.Yes = True}
+            answers.Answer(Of FrmOplataD)(
+                Sub(f)
+                    pick(f, "cmbDIRECTION", direction)
+                    find(f, "cmbKODOP").Text = kodop
+                    pick(f, "cmbVALP", valp)
+                    find(f, "tbSUMP").Text = sum
+                    pick(f, "cmbVALK", valk)
+                    find(f, "tbSUMK").Text = If(sumk, sum)
+                    pick(f, "cmbKODS", "840")
+                    pick(f, "cmbPR_PRED_DOC", "4")
+                    find(f, "tbD_REFER").Text = dRefer
+                    Run(f, "BtnAdd_Click")
+                End Sub)
+            frm.Add()
+            Assert.True(answers.Texts.Count > 0 AndAlso answers.Texts.Last().Contains("Платёж добавлен в базу данных."), String.Join(" | ", answers.Texts))
+        End Using
+        Return Rows("OPLATA_SELECT_181", "@RESIDENT_ID", ResidentID).Rows.Cast(Of DataRow).Max(Function(r) CInt(r("OPL_ID")))
     End Function
 
     ''' <summary>The rows a procedure answers, read as the program reads them.</summary>

@@ -33,11 +33,9 @@ Public Class Jobs07_PaymentEditorTests
         End While
     End Sub
 
-    ''' <summary>A payment saved as the editor saves it (OPLATA_INSERT with the editor's fields).</summary>
+    ''' <summary>A payment of the client entered in the payment card.</summary>
     Private Shared Function Payment(jobs As DocumentJobs, npp As Integer, sum As Decimal, Optional direction As String = "1", Optional kodop As String = "10100") As Integer
-        Return jobs.Insert("OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", jobs.ResidentID, "@NPP", npp, "@D_REFER", New Date(2024, 3, 4),
-                           "@DIRECTION", direction, "@KODOP", kodop, "@VALP", "840", "@SUMP", sum, "@VALK", "840", "@SUMK", sum,
-                           "@KODS", "840", "@PRIZ_138", "2", "@PR_PRED_DOC", 4, "@D_LOAD", New Date(2024, 3, 5))
+        Return jobs.AddPayment(sum.ToString(), direction, kodop)
     End Function
 
     <Fact>
@@ -244,7 +242,10 @@ Public Class Jobs07_PaymentEditorTests
     <Fact>
     Public Sub EditorAuthorise_SetsAndClearsThePaymentsAuthorisation()
         Using jobs As New DocumentJobs(db)
-            Dim opl = Payment(jobs, 1, 100D)
+            ' A payment loaded from the client's programme (its load date set), as the loader saves it: only those are authorised.
+            Dim opl = jobs.Insert("OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", jobs.ResidentID, "@NPP", 1, "@D_REFER", New Date(2024, 3, 4),
+                                  "@DIRECTION", "1", "@KODOP", "10100", "@VALP", "840", "@SUMP", 100D, "@VALK", "840", "@SUMK", 100D,
+                                  "@KODS", "840", "@PRIZ_138", "2", "@PR_PRED_DOC", 4, "@D_LOAD", New Date(2024, 3, 5))
             Dim list = jobs.Open(Of FrmMDI_OPLATA)(MDI.MDIForm.Oplata)
             Dim authorised As Object = Nothing
             Dim texts = InEditor(list,

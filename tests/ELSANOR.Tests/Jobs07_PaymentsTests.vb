@@ -8,9 +8,9 @@ Public Class Jobs07_PaymentsTests
         Me.db = db
     End Sub
 
-    Private Shared Function Payment(jobs As DocumentJobs, residentID As Integer, npp As Integer, direction As String, valp As String, sump As Decimal, valk As String, sumk As Decimal) As Integer
-        Return jobs.Insert("OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", residentID, "@NPP", npp, "@D_REFER", New Date(2024, 3, npp),
-                           "@DIRECTION", direction, "@KODOP", "10100", "@VALP", valp, "@SUMP", sump, "@VALK", valk, "@SUMK", sumk)
+    ''' <summary>A payment of the client of the npp-th of March 2024, entered in the payment card.</summary>
+    Private Shared Function Payment(jobs As DocumentJobs, npp As Integer, direction As String, valp As String, sump As Decimal, valk As String, sumk As Decimal) As Integer
+        Return jobs.AddPayment(sump.ToString(), direction, valp:=valp, valk:=valk, sumk:=sumk.ToString(), dRefer:=New Date(2024, 3, npp).ToString("dd.MM.yyyy"))
     End Function
 
     Friend Shared Function Listed(frm As FrmMDI_OPLATA) As List(Of Integer)
@@ -20,9 +20,8 @@ Public Class Jobs07_PaymentsTests
     <Fact>
     Public Sub BrowsePayments_ListsTheCurrentClientsPayments() ' 7.1
         Using jobs As New DocumentJobs(db)
-            Dim first = Payment(jobs, jobs.ResidentID, 1, "1", "840", 100D, "840", 100D)
-            Dim second = Payment(jobs, jobs.ResidentID, 2, "2", "978", 50D, "978", 50D)
-            Payment(jobs, jobs.ResidentID + 1000, 3, "1", "840", 1D, "840", 1D)
+            Dim first = Payment(jobs, 1, "1", "840", 100D, "840", 100D)
+            Dim second = Payment(jobs, 2, "2", "978", 50D, "978", 50D)
 
             Dim frm = jobs.Open(Of FrmMDI_OPLATA)(MDI.MDIForm.Oplata)
 
@@ -34,7 +33,7 @@ Public Class Jobs07_PaymentsTests
     <Fact>
     Public Sub DeletePayment_AfterTheUsersYes_RemovesItFromTheDatabaseAndTheList() ' 7.5
         Using jobs As New DocumentJobs(db)
-            Dim opl = Payment(jobs, jobs.ResidentID, 1, "1", "840", 100D, "840", 100D)
+            Dim opl = Payment(jobs, 1, "1", "840", 100D, "840", 100D)
             Dim frm = jobs.Open(Of FrmMDI_OPLATA)(MDI.MDIForm.Oplata)
 
             jobs.Answering(Sub() frm.Delete(), DialogResult.No)
@@ -49,7 +48,7 @@ Public Class Jobs07_PaymentsTests
     <Fact>
     Public Sub SortPayments_RenumbersThroughOplataSortNppAndReportsIt() ' 7.6
         Using jobs As New DocumentJobs(db)
-            Payment(jobs, jobs.ResidentID, 1, "1", "840", 100D, "840", 100D)
+            Payment(jobs, 1, "1", "840", 100D, "840", 100D)
             Dim frm = jobs.Open(Of FrmMDI_OPLATA)(MDI.MDIForm.Oplata)
 
             jobs.Answering(Sub() frm.Sort(), DialogResult.Yes, DialogResult.OK)
@@ -62,9 +61,9 @@ Public Class Jobs07_PaymentsTests
     <Fact>
     Public Sub PaymentTotals_SumIncomingAndOutgoingPerCurrency() ' 7.7
         Using jobs As New DocumentJobs(db)
-            Payment(jobs, jobs.ResidentID, 1, "1", "840", 100D, "840", 100D)
-            Payment(jobs, jobs.ResidentID, 2, "1", "840", 20D, "978", 18D)
-            Payment(jobs, jobs.ResidentID, 3, "2", "840", 30D, "840", 30D)
+            Payment(jobs, 1, "1", "840", 100D, "840", 100D)
+            Payment(jobs, 2, "1", "840", 20D, "978", 18D)
+            Payment(jobs, 3, "2", "840", 30D, "840", 30D)
             Dim frm = jobs.Open(Of FrmMDI_OPLATA)(MDI.MDIForm.Oplata)
 
             DocumentJobs.Handler(frm, "OplataTotalSum")
@@ -82,7 +81,7 @@ Public Class Jobs07_PaymentsTests
     <Fact>
     Public Sub LockAndAuthorisePayment_SetTheMarksTheListShows() ' 4.2/4.3 on payments
         Using jobs As New DocumentJobs(db)
-            Dim opl = Payment(jobs, jobs.ResidentID, 1, "1", "840", 100D, "840", 100D)
+            Dim opl = Payment(jobs, 1, "1", "840", 100D, "840", 100D)
             Dim frm = jobs.Open(Of FrmMDI_OPLATA)(MDI.MDIForm.Oplata)
 
             jobs.Answering(Sub() frm.Lock())

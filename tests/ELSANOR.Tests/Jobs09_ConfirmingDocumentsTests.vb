@@ -8,14 +8,6 @@ Public Class Jobs09_ConfirmingDocumentsTests
         Me.db = db
     End Sub
 
-    ''' <summary>A confirming document of a certificate (form 181-И), saved as FrmSPR_CONFIRMD_181I saves it.</summary>
-    Private Shared Function Document(jobs As DocumentJobs, residentID As Integer, sprID As Integer, nGtd As String,
-                                     valp As String, sump As Decimal, valk As String, sumk As Decimal, Optional notCalc As Object = Nothing) As Integer
-        Return jobs.Insert("SPR_CONFIRM_INSERT", "@PD_ID", "@RESIDENT_ID", residentID, "@SPR_ID", sprID, "@PS_ID", 1, "@PRIZ_138", "2",
-                           "@N_GTD", nGtd, "@D_DOC", New Date(2024, 5, 1), "@D_PRED", New Date(2024, 5, 2), "@NPP", 1, "@KODD", "01_3",
-                           "@VALP", valp, "@SUMP", sump, "@VALK", valk, "@SUMK", sumk, "@PR_NOT_CALC", If(notCalc, DBNull.Value))
-    End Function
-
     Private Shared Function Listed(grid As BCCAS.Data.GridView, column As String) As List(Of Integer)
         Return CType(grid, DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells(column).Value)).OrderBy(Function(x) x).ToList()
     End Function
@@ -62,9 +54,10 @@ Public Class Jobs09_ConfirmingDocumentsTests
     <Fact>
     Public Sub ConfirmingDocumentTotals_SumPerCurrencyLeavingOutDocumentsNotCounted() ' 9.10
         Using jobs As New DocumentJobs(db)
-            Document(jobs, jobs.ResidentID, 1, "ГТД-1", "840", 10D, "978", 9D)
-            Document(jobs, jobs.ResidentID, 1, "ГТД-2", "840", 5D, "840", 5D)
-            Document(jobs, jobs.ResidentID, 1, "ГТД-3", "840", 1000D, "840", 1000D, "*")
+            Dim ps = jobs.RegisterUK()
+            jobs.AddDocument(ps, "ГТД-1", "10", "978", "9")
+            jobs.AddDocument(ps, "ГТД-2", "5")
+            jobs.AddDocument(ps, "ГТД-3", "1000", notCalc:=True)
             Dim frm = jobs.Open(Of FrmMDI_PD)(MDI.MDIForm.PD)
 
             DocumentJobs.Handler(frm, "PDTotalSum")
