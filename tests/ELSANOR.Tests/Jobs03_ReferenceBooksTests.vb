@@ -190,6 +190,7 @@ Public Class Jobs03_ReferenceBooksTests
                 Sub(f)
                     f.TxtName.Text = "Global Trading GmbH"
                     f.CmbCountry.SelectedIndex = f.CmbCountry.FindStringExact("276")
+                    f.cmbTYPE.SelectedIndex = f.cmbTYPE.FindStringExact("Юридическое лицо")
                     f.BtnAdd.PerformClick()
                 End Sub)
         Finally
@@ -198,6 +199,7 @@ Public Class Jobs03_ReferenceBooksTests
         Dim saved = Named("IN_PART_SELECT", "NAMEP", "Global Trading GmbH", "@RESIDENT_ID", client)
         Assert.Single(saved)
         Assert.Equal("276", saved(0)("KODS").ToString())
+        Assert.Equal("Юридическое лицо ГЕРМАНИЯ", saved(0)("NAME_TYPE").ToString() & " " & saved(0)("NAMES").ToString())
     End Sub
 
     ' 3.10 Клиенты Банка → Банки Контрагентов: a bank of the current counterparty, found by its SWIFT code.

@@ -162,11 +162,11 @@ Public Class DocumentJobs
     End Function
 
     ''' <summary>
-    ''' A payment (181-И, country 840, without a UK) entered in the payment card from the payment list's «Добавить»;
+    ''' A payment (181-И, country 840, under the UK numbered nPS if given) entered in the payment card from the payment list's «Добавить»;
     ''' returns its OPL_ID.
     ''' </summary>
     Public Function AddPayment(sum As String, Optional direction As String = "1", Optional kodop As String = "10100", Optional valp As String = "840",
-                               Optional valk As String = "840", Optional sumk As String = Nothing, Optional dRefer As String = "04.03.2024") As Integer
+                               Optional valk As String = "840", Optional sumk As String = Nothing, Optional dRefer As String = "04.03.2024", Optional nPS As String = Nothing) As Integer
         Dim frm = Open(Of FrmMDI_OPLATA)(MDI.MDIForm.Oplata)
         Dim find = Function(f As Form, name As String) f.Controls.Find(name, True).Single()
         Dim pick = Sub(f As Form, name As String, text As String)
@@ -176,6 +176,7 @@ Public Class DocumentJobs
         Using answers = New ModalAnswers With {.Yes = True}
             answers.Answer(Of FrmOplataD)(
                 Sub(f)
+                    If nPS IsNot Nothing Then pick(f, "cmbPS", nPS)
                     pick(f, "cmbDIRECTION", direction)
                     find(f, "cmbKODOP").Text = kodop
                     pick(f, "cmbVALP", valp)
@@ -188,7 +189,7 @@ Public Class DocumentJobs
                     Run(f, "BtnAdd_Click")
                 End Sub)
             frm.Add()
-            Assert.True(answers.Texts.Count > 0 AndAlso answers.Texts.Last().Contains("Платёж добавлен в базу данных."), String.Join(" | ", answers.Texts))
+            Assert.True(answers.Texts.Any(Function(t) t.Contains("Платёж добавлен в базу данных.")), String.Join(" | ", answers.Texts))
         End Using
         Return Rows("OPLATA_SELECT_181", "@RESIDENT_ID", ResidentID).Rows.Cast(Of DataRow).Max(Function(r) CInt(r("OPL_ID")))
     End Function

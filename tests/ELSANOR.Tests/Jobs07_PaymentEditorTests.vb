@@ -73,6 +73,16 @@ Public Class Jobs07_PaymentEditorTests
         End Using
     End Sub
 
+    ' 7.2 under a UK: the card reads the UK's contract (its counterparty, terms, services) and saves the payment with it.
+    <Fact>
+    Public Sub AddPaymentUnderAUK_IsSavedWithTheUK()
+        Using jobs As New DocumentJobs(db)
+            Dim ps = jobs.RegisterUK()
+            Dim opl = jobs.AddPayment("100", nPS:=CStr(jobs.Rows("UK_SELECT", "@PS_ID", ps).Rows(0)("N_PS")))
+            Assert.Equal(ps, CInt(jobs.Rows("OPLATA_SEL_BY_ID", "@OPL_ID", opl).Rows(0)("PS_ID")))
+        End Using
+    End Sub
+
     ' 7.2: the editor's checks: equal currencies with different sums are refused and nothing is saved.
     <Fact>
     Public Sub AddPayment_DifferentSumsInOneCurrencyAreRefused()
