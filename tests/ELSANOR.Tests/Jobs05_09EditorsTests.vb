@@ -139,12 +139,16 @@ Public Class Jobs05_09EditorsTests
             OperationCodes(jobs)
             Dim a = Contract(jobs, Partner(jobs))
             Dim frm = jobs.Open(Of FrmMDI_DOGOVOR)(MDI.MDIForm.Dogovor)
-            Dim listed = -1
+            Dim listed = -1, left = -1, row As DataRow = Nothing
             Using answers = New ModalAnswers() With {.Yes = True}
                 answers.Answer(Of FrmDOGOVOR_Contract)(
                     Sub(d)
                         DocumentJobs.Handler(d, "btnAddOplata_Click", d.btnAddOplata, EventArgs.Empty)
                         listed = CType(d.gridOPLATA_DOGOVOR, DataGridView).RowCount
+                        row = jobs.Rows("OPLATA_DOGOVOR_SELECT", "@RESIDENT_ID", jobs.ResidentID, "@DOG_ID", a).Rows.Cast(Of DataRow).Single()
+                        ' The payment removed again from the card's list (1.18: the list's OPL_ID is the payment's key).
+                        DocumentJobs.Handler(d, "btnRemoveOplata_Click", d.btnRemoveOplata, EventArgs.Empty)
+                        left = CType(d.gridOPLATA_DOGOVOR, DataGridView).RowCount
                     End Sub)
                 answers.Answer(Of FrmOPLATA_DOGOVORD)(
                     Sub(p)
@@ -162,11 +166,13 @@ Public Class Jobs05_09EditorsTests
                         p.btnSave.PerformClick()
                     End Sub)
                 frm.Edit()
-                Assert.True(answers.Texts.Count = 1, String.Join(" | ", answers.Texts))
+                Assert.True(answers.Texts.Count = 3, String.Join(" | ", answers.Texts))
                 Assert.Contains("Информация платежа другого Банка добавлена в базу данных.", answers.Texts(0))
+                Assert.Contains("Информация платежа другого Банка удалена.", answers.Texts(2))
             End Using
             Assert.Equal(1, listed)
-            Dim row = jobs.Rows("OPLATA_DOGOVOR_SELECT", "@RESIDENT_ID", jobs.ResidentID, "@DOG_ID", a).Rows.Cast(Of DataRow).Single()
+            Assert.Equal(0, left)
+            Assert.Empty(jobs.Rows("OPLATA_DOGOVOR_SELECT", "@RESIDENT_ID", jobs.ResidentID, "@DOG_ID", a).Rows)
             Assert.Equal(400D, CDec(row("SUMP")))
             Assert.Equal("10100", CStr(row("KODOP")))
             Assert.Equal("2000/0000", CStr(row("REGNB")))
