@@ -60,8 +60,7 @@ Public Class Jobs06_16_RestTests
     Public Sub ReRegisterDealPassport138I_AddsTheNextReRegistrationWithItsBasis()
         Using jobs As New DocumentJobs(db)
             Dim a = Jobs06_UkMoreTests.Registered(jobs, "13030001/1481/0000/1/1", priz138:="1")
-            Dim dog = jobs.Insert("DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", jobs.ResidentID, "@DOG_ID_ORIGINAL", 0,
-                                  "@VID_KONTR", "1", "@N_KONTR", "К-1", "@D_KONTR", New Date(2013, 2, 20), "@KVALK", "840", "@SUMK", 1000D, "@D_END", New Date(2026, 12, 31))
+            Dim dog = jobs.AddContract("К-1")
             jobs.Rows("UK_UPDATE", "@PS_ID", a, "@DOG_ID", dog, "@DOG_NPP", 1, "@D_PS", New Date(2013, 3, 1))
             jobs.Insert("PS_MOD_INSERT", "@MOD_ID", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a, "@N_PS_MOD", "1", "@D_PS_MOD", New Date(2014, 3, 1))
             Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)

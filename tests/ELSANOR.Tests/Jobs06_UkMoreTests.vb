@@ -191,8 +191,7 @@ Public Class Jobs06_UkMoreTests
     Public Sub ReRegisterDealPassport_AddsTheNextReRegistration() ' 6.5 (a passport of 117-И with one re-registration)
         Using jobs As New DocumentJobs(db)
             Dim a = Registered(jobs, "06120001/1000/0000/1/0", priz138:="")
-            Dim dog = jobs.Insert("DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", jobs.ResidentID, "@DOG_ID_ORIGINAL", 0,
-                                  "@VID_KONTR", "1", "@N_KONTR", "К-1", "@D_KONTR", New Date(2006, 11, 10), "@KVALK", "840", "@SUMK", 1000D, "@D_END", New Date(2026, 12, 31))
+            Dim dog = jobs.AddContract("К-1")
             jobs.Rows("UK_UPDATE", "@PS_ID", a, "@DOG_ID", dog, "@DOG_NPP", 1, "@D_PS", New Date(2006, 12, 1))
             jobs.Insert("RAZRESH_INSERT", "@RAZR_ID", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a, "@VALK", "840", "@SUM_RAZR", 1000D)
             jobs.Insert("PS_MOD_INSERT", "@MOD_ID", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a, "@N_PS_MOD", "1", "@D_PS_MOD", New Date(2007, 3, 1))
@@ -302,7 +301,7 @@ Public Class Jobs06_UkMoreTests
     Public Sub GasPaymentRequest172U_IsFormedWithItsMessages() ' 6.7 (the UK's counterparty, transfer row and payment as the VBK reads them)
         Using jobs As New DocumentJobs(db)
             Dim a = Registered(jobs, "24020001/1481/0000/1/1")
-            jobs.Insert("OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a, "@DIRECTION", "1", "@D_REFER", New Date(2024, 3, 1), "@KODOP", "11100", "@VALP", "840", "@SUMP", 100D)
+            jobs.AddPayment("100", kodop:="11100", dRefer:="01.03.2024", nPS:=CStr(jobs.Rows("UK_SELECT", "@PS_ID", a).Rows(0)("N_PS")))
             ReadBCCASSET()
             Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
 
