@@ -136,7 +136,6 @@ Public Class Jobs05_09EditorsTests
     <Fact>
     Public Sub PaymentThroughAnotherBank_AddedInTheContractCard_IsListedThere() ' 5.6
         Using jobs As New DocumentJobs(db)
-            OperationCodes(jobs)
             Dim a = Contract(jobs, Partner(jobs))
             Dim frm = jobs.Open(Of FrmMDI_DOGOVOR)(MDI.MDIForm.Dogovor)
             Dim listed = -1, left = -1, row As DataRow = Nothing
@@ -516,18 +515,15 @@ Public Class Jobs05_09EditorsTests
         End Try
     End Sub
 
-    ''' <summary>Operation codes (offered for payments under contracts: 10100 yes, 10200 no) and payment signs.</summary>
+    ''' <summary>The tuner's starting marks: operation codes offered for payments under contracts (10100 yes, 10200 no).</summary>
     Private Shared Sub OperationCodes(jobs As DocumentJobs)
         jobs.Insert("VIDOP_INSERT", "@RC", "@TYPE", 0, "@KOD", "10100", "@NAMEOP", "Аванс", "@PRIZ_138", "2", "@KODOP_FOR_KONTRAKT", "1")
         jobs.Insert("VIDOP_INSERT", "@RC", "@TYPE", 0, "@KOD", "10200", "@NAMEOP", "Оплата", "@PRIZ_138", "2", "@KODOP_FOR_KONTRAKT", "0")
-        jobs.Insert("VID_OPLATA_DIRECTION_INSERT", "@RC", "@KOD", "1", "@NAME_DIRECTION", "зачисление")
-        jobs.Insert("VID_OPLATA_DIRECTION_INSERT", "@RC", "@KOD", "2", "@NAME_DIRECTION", "списание")
     End Sub
 
     <Fact>
     Public Sub AddCurrencyOperationCertificate_SavesItsFirstOperation() ' 8.3
         Using jobs As New DocumentJobs(db)
-            OperationCodes(jobs)
             Dim frm = jobs.Open(Of FrmMDI_VO)(MDI.MDIForm.VO)
             Dim number As String = Nothing
             Using answers = New ModalAnswers() With {.Yes = True}
@@ -585,7 +581,6 @@ Public Class Jobs05_09EditorsTests
     <Fact>
     Public Sub AddOperationToTheCurrentCertificate_NumbersItNext() ' 8.4
         Using jobs As New DocumentJobs(db)
-            OperationCodes(jobs)
             Dim first = Operation(jobs)
             Dim frm = jobs.Open(Of FrmMDI_SVO)(MDI.MDIForm.SVO)
             Dim npp As String = Nothing
@@ -612,7 +607,6 @@ Public Class Jobs05_09EditorsTests
     <Fact>
     Public Sub EditOperation_SavesTheChangedCard() ' 8.5
         Using jobs As New DocumentJobs(db)
-            OperationCodes(jobs)
             Dim a = Operation(jobs)
             Dim frm = jobs.Open(Of FrmMDI_VO)(MDI.MDIForm.VO)
             Dim shown As String = Nothing
@@ -637,9 +631,6 @@ Public Class Jobs05_09EditorsTests
     <Fact>
     Public Sub OperationToPayment_OpensThePaymentCardFilledFromTheOperation() ' 8.8
         Using jobs As New DocumentJobs(db)
-            OperationCodes(jobs)
-            jobs.Insert("VID_USLUG_INSERT", "@RC", "@KOD", "1", "@NAME_USLUG", "Услуги")
-            jobs.Insert("VID_DIRECTION_INSERT", "@RC", "@KOD", "1", "@NAME", "ввоз")
             Operation(jobs)
             Dim frm = jobs.Open(Of FrmMDI_VO)(MDI.MDIForm.VO)
             Dim shown As String = Nothing, sum As Decimal
