@@ -10,14 +10,15 @@ Public Class Jobs05_06_ContractChainTests
     End Sub
 
     ''' <summary>
-    ''' The client's counterparty as its card (FrmIn_PartnerD) saves it; a contract entered in the contract card from the
-    ''' list's «Добавить» with it. Returns the messages the card showed.
+    ''' The client's counterparty as its card (FrmIn_PartnerD) saves it; an import contract (kind 2) entered in the contract
+    ''' card from the list's «Добавить» with it. Returns the messages the card showed.
     ''' </summary>
     Friend Shared Function EnteredContract(jobs As DocumentJobs, nKontr As String) As List(Of String)
         jobs.Insert("IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", jobs.ResidentID, "@NAMEP", "Lieferant GmbH", "@KODS", "276", "@TYPE", "1")
         Dim frm = jobs.Open(Of FrmMDI_DOGOVOR)(MDI.MDIForm.Dogovor)
         Using answers = New ModalAnswers().Answer(Of FrmDOGOVOR_Contract)(
             Sub(d)
+                d.cmbKodContract.SelectedIndex = d.cmbKodContract.FindString("2-")
                 d.cmbListInPartner.SelectedIndex = 0
                 d.tbN_KONTR.Text = nKontr
                 d.tbD_KONTR.Text = "10.01.2024"
@@ -78,13 +79,14 @@ Public Class Jobs05_06_ContractChainTests
             Assert.Equal({"1", "2"}, Cells(frm.GridNPP, "DOG_NPP"))
             Dim versions = jobs.Rows("DOGOVOR_SELECT_BY_ID", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).OrderBy(Function(r) CInt(r("DOG_NPP"))).ToArray()
             Assert.Equal({1000D, 1300D}, versions.Select(Function(r) CDec(r("SUMK"))).ToArray())
+            Assert.Equal({"2", "2"}, versions.Select(Function(r) CStr(r("VID_KONTR"))).ToArray())
 
             ' A UK registered on the contract's last version, then its list, its context menu and its card.
             jobs.Rows("RESIDENTS_UPDATE", "@RESIDENT_ID", jobs.ResidentID, "@TYPE", "U", "@DGR", New Date(2010, 1, 15), "@OGRN", "1027700000001", "@INN", "7700000001", "@KPP", "770001001")
             Dim uk = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
             jobs.Driving(Of FrmUK_Contract)(Sub() uk.Add(True),
                 Sub(card) Jobs06_UkMoreTests.OnCard(card, Sub()
-                                                              Jobs06_UkMoreTests.Pick(card, "cmbContractCode", "1")
+                                                              Jobs06_UkMoreTests.Pick(card, "cmbContractCode", "2")
                                                               Jobs06_UkMoreTests.Pick(card, "cmbPR_RES", "1")
                                                               Jobs06_UkMoreTests.Pick(card, "cmbTYPE_DOC_PRED", "2")
                                                               Jobs06_UkMoreTests.Field(card, "tbDATE_DOC_PRED").Text = Common.gBaseDate.ToString("dd.MM.yyyy")
