@@ -123,6 +123,7 @@ Public Class Jobs03_ReferenceBooksTests
                 Sub(f)
                     f.tbN_SCHET.Text = "40702840500000000077"
                     f.cmbKODV.SelectedIndex = f.cmbKODV.FindStringExact("840")
+                    f.cmbTYPES_SCHETS.SelectedIndex = 1
                     f.btnSave.PerformClick()
                 End Sub)
         Finally
@@ -131,6 +132,7 @@ Public Class Jobs03_ReferenceBooksTests
         Dim saved = Named("SCHET_SELECT", "N_SCHET", "40702840500000000077", "@RESIDENT_ID", client)
         Assert.Single(saved)
         Assert.Equal("840", saved(0)("KODV").ToString())
+        Assert.Equal("Текущий валютный Доллар США", saved(0)("NAME_TYPE").ToString() & " " & saved(0)("NAMEV").ToString())
     End Sub
 
     ' 3.7 An account number must have 20 characters.
