@@ -110,10 +110,22 @@ Partial Module Common
     End Function
 
     ''' <summary>
+    ''' Where the program leaves a bank (at exit, before a change of branch): the group, client and UK
+    ''' current now are this bank's start ones, read by the main window when the bank is opened again.
+    ''' </summary>
+    Public Sub SaveStartDocuments()
+        BCCAS.Current.Inifile.Write(CStr(BCCAS.Current.Bank.ID) & "_StartGroup", MDI.CurrentID.GROUP_ID)
+        BCCAS.Current.Inifile.Write(CStr(BCCAS.Current.Bank.ID) & "_StartKlient", MDI.CurrentID.RESIDENT_ID)
+        BCCAS.Current.Inifile.Write(CStr(BCCAS.Current.Bank.ID) & "_StartPS", MDI.CurrentID.PS_ID)
+    End Sub
+
+    ''' <summary>
     ''' On exit: writes the main window's size, position and state (set by VK_Exit) and the print,
-    ''' font and informer choices of the main menu back to the keys ReadBCCASSET reads them from.
+    ''' font and informer choices of the main menu back to the keys ReadBCCASSET reads them from,
+    ''' and the bank's start group, client and UK.
     ''' </summary>
     Public Sub SaveAndExit()
+        SaveStartDocuments()
         SetPrivateIni(gAppName, "StartWight", sStartWight, gBCCASSETFileName)
         SetPrivateIni(gAppName, "StartHeight", sStartHeight, gBCCASSETFileName)
         SetPrivateIni(gAppName, "StartTop", s_Top, gBCCASSETFileName)

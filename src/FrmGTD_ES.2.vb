@@ -838,6 +838,7 @@ Partial Public Class FrmGTD_ES
             End If
 
             '=======================================================================================================================
+            If arError.Length = 0 Then strES_REZ = "0 – электронное сообщение принято"
             If arError.Length > 0 Then                                      'имеются ошибки по данному ЭС
                 If StrN_ESDT.Trim.Length = 0 Then
                     StrN_ESDT = DSXml.Tables(0).Rows(iRow)("n/n").ToString.TrimStart("0")

@@ -4,8 +4,9 @@ Partial Class FrmGTD_ES
 
     ''' <summary>
     ''' Fills the folders from the saved paths (as FrmGTD_ARJ does), the error list of the archive
-    ''' receipt (item 0 blank: arARJError is read at SelectedIndex - 1), the responsible person,
-    ''' and the grid of the ES files in the ES folder.
+    ''' receipt (item 0 blank: arARJError is read at SelectedIndex - 1; with no reason in the list the
+    ''' archive receipt's group stays disabled), the responsible person, and the grid of the ES files
+    ''' in the ES folder.
     ''' </summary>
     Private Sub FrmGTD_ES_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         tbPathToEM.Text = gPathFromFTS_1459PP_EM.Trim
@@ -18,6 +19,7 @@ Partial Class FrmGTD_ES
         Next
         cmbErrorARJ.SelectedIndex = 0
         btnMakeErrKvitARJ.Enabled = tbARJName.Text.Trim.Length > 0
+        gbKvitARJ.Enabled = cmbErrorARJ.Items.Count > 1
 
         ReadUpolnomB(cmbFIO, DS_FIO, "FIO", "PR_1459")
         cmbFIO.Text = ReadValueFromSetFileByBank_ID(gBANK_ID.ToString & "_GTD_FIO")

@@ -312,7 +312,7 @@ Partial Public Class FrmGlobalSearch
         tbOGRN.Text = tbOGRN.Text.Trim
         ' Refuses to run with no criteria at all, because that would load every resident. The grid
         ' keeps its previous contents in that case.
-        If cmbGroups.SelectedValue = -1 AndAlso tbTELEX.Text.Length = 0 AndAlso tbRES_D_LOAD.Text.Length = 0 AndAlso tbRES_D_LOAD_END.Text.Length = 0 AndAlso cmbNAMER.Text.Length = 0 AndAlso tbINN.Text.Length = 0 AndAlso tbKPP.Text.Length = 0 AndAlso tbOKPOR.Text.Length = 0 AndAlso tbOGRN.Text.Length = 0 Then
+        If If(cmbGroups.SelectedValue, -1) = -1 AndAlso tbTELEX.Text.Length = 0 AndAlso tbRES_D_LOAD.Text.Length = 0 AndAlso tbRES_D_LOAD_END.Text.Length = 0 AndAlso cmbNAMER.Text.Length = 0 AndAlso tbINN.Text.Length = 0 AndAlso tbKPP.Text.Length = 0 AndAlso tbOKPOR.Text.Length = 0 AndAlso tbOGRN.Text.Length = 0 Then
             Message.Information("Задайте критерии отбора для поиска информации.")
             Exit Sub
         End If

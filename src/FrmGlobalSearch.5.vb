@@ -16,7 +16,7 @@ Partial Public Class FrmGlobalSearch
         ' -1 in the group list and 0 in the resident list mean nothing is chosen. A new criterion
         ' must be added both here and to the parameters, or a search with only that field filled
         ' is refused.
-        If cmbGroups.SelectedValue = -1 AndAlso cmbResidents.SelectedValue = 0 AndAlso tbD_U_ISB_ID.Text.Length = 0 AndAlso tbDOG_D_LOAD.Text.Length = 0 AndAlso tbDOG_D_LOAD_END.Text.Length = 0 AndAlso tbN_KONTR.Text.Length = 0 AndAlso tbD_KONTR.Text.Length = 0 AndAlso tbD_KONTR_END.Text.Length = 0 AndAlso tbN_DOPSOGL.Text.Length = 0 AndAlso tbD_DOPSOGL.Text.Length = 0 AndAlso tbD_DOPSOGL_END.Text.Length = 0 AndAlso cmbKVALK.Text.Length = 0 AndAlso tbSUMK.Text.Length = 0 AndAlso tbD_END.Text.Length = 0 AndAlso tbD_END_END.Text.Length = 0 Then
+        If If(cmbGroups.SelectedValue, -1) = -1 AndAlso cmbResidents.SelectedValue = 0 AndAlso tbD_U_ISB_ID.Text.Length = 0 AndAlso tbDOG_D_LOAD.Text.Length = 0 AndAlso tbDOG_D_LOAD_END.Text.Length = 0 AndAlso tbN_KONTR.Text.Length = 0 AndAlso tbD_KONTR.Text.Length = 0 AndAlso tbD_KONTR_END.Text.Length = 0 AndAlso tbN_DOPSOGL.Text.Length = 0 AndAlso tbD_DOPSOGL.Text.Length = 0 AndAlso tbD_DOPSOGL_END.Text.Length = 0 AndAlso cmbKVALK.Text.Length = 0 AndAlso tbSUMK.Text.Length = 0 AndAlso tbD_END.Text.Length = 0 AndAlso tbD_END_END.Text.Length = 0 Then
             Message.Information("Задайте критерии отбора для поиска информации.", "")
         Else
             ' Parameters of a stored procedure are bound by name, so the order of the AddWithValue
@@ -82,7 +82,7 @@ Partial Public Class FrmGlobalSearch
         tbPS_N_KONTR.Text = tbPS_N_KONTR.Text.Trim
         ' Every field trimmed above and every date box sent below appears in this check, including
         ' both close-date boxes.
-        If cmbGroups.SelectedValue = -1 AndAlso cmbResidents.SelectedValue = 0 AndAlso tbPS_U_ISB_ID.Text.Length = 0 AndAlso tbPS_D_LOAD.Text.Length = 0 AndAlso tbPS_D_LOAD_END.Text.Length = 0 AndAlso tbN_PS.Text.Length = 0 AndAlso tbRegN1.Text.Length = 0 AndAlso tbRegN2.Text.Length = 0 AndAlso tbContractCode.Text.Length = 0 AndAlso tbPR_RES.Text.Length = 0 AndAlso tbPS_N_KONTR.Text.Length = 0 AndAlso tbPS_D_KONTR.Text.Length = 0 AndAlso tbPS_D_KONTR_END.Text.Length = 0 AndAlso cmbPS_KVALK.Text.Length = 0 AndAlso tbPS_D_END.Text.Length = 0 AndAlso tbPS_D_END_END.Text.Length = 0 AndAlso tbD_CLOSE.Text.Length = 0 AndAlso tbD_CLOSE_END.Text.Length = 0 Then
+        If If(cmbGroups.SelectedValue, -1) = -1 AndAlso cmbResidents.SelectedValue = 0 AndAlso tbPS_U_ISB_ID.Text.Length = 0 AndAlso tbPS_D_LOAD.Text.Length = 0 AndAlso tbPS_D_LOAD_END.Text.Length = 0 AndAlso tbN_PS.Text.Length = 0 AndAlso tbRegN1.Text.Length = 0 AndAlso tbRegN2.Text.Length = 0 AndAlso tbContractCode.Text.Length = 0 AndAlso tbPR_RES.Text.Length = 0 AndAlso tbPS_N_KONTR.Text.Length = 0 AndAlso tbPS_D_KONTR.Text.Length = 0 AndAlso tbPS_D_KONTR_END.Text.Length = 0 AndAlso cmbPS_KVALK.Text.Length = 0 AndAlso tbPS_D_END.Text.Length = 0 AndAlso tbPS_D_END_END.Text.Length = 0 AndAlso tbD_CLOSE.Text.Length = 0 AndAlso tbD_CLOSE_END.Text.Length = 0 Then
             Message.Information("Задайте критерии отбора для поиска информации.", "")
         Else
             Dim CMD As SqlClient.SqlCommand = Current.Sql.NewSqlCommand("dbo.FIND_PS", CommandType.StoredProcedure)
@@ -136,7 +136,7 @@ Partial Public Class FrmGlobalSearch
         tbKODD.Text = tbKODD.Text.Trim
         ' The check counts tbPD_SPR_GUID, so a search by that value alone is allowed even though
         ' its parameter is added last.
-        If cmbGroups.SelectedValue = -1 AndAlso cmbResidents.SelectedValue = 0 AndAlso tbPD_U_ISB_ID.Text.Length = 0 AndAlso tbPD_SPR_GUID.Text.Length = 0 AndAlso tbPD_D_LOAD.Text.Length = 0 AndAlso tbPD_D_LOAD_END.Text.Length = 0 AndAlso tbN_GTD.Text.Length = 0 AndAlso tbD_DOC.Text.Length = 0 AndAlso tbD_DOC_END.Text.Length = 0 AndAlso tbKODD.Text.Length = 0 AndAlso cmbPD_VAL.Text.Length = 0 AndAlso tbPD_SUM.Text.Length = 0 Then
+        If If(cmbGroups.SelectedValue, -1) = -1 AndAlso cmbResidents.SelectedValue = 0 AndAlso tbPD_U_ISB_ID.Text.Length = 0 AndAlso tbPD_SPR_GUID.Text.Length = 0 AndAlso tbPD_D_LOAD.Text.Length = 0 AndAlso tbPD_D_LOAD_END.Text.Length = 0 AndAlso tbN_GTD.Text.Length = 0 AndAlso tbD_DOC.Text.Length = 0 AndAlso tbD_DOC_END.Text.Length = 0 AndAlso tbKODD.Text.Length = 0 AndAlso cmbPD_VAL.Text.Length = 0 AndAlso tbPD_SUM.Text.Length = 0 Then
             Message.Information("Задайте критерии отбора для поиска информации.", "")
         Else
             Dim CMD As SqlClient.SqlCommand = Current.Sql.NewSqlCommand("dbo.FIND_PD", CommandType.StoredProcedure)
@@ -181,7 +181,7 @@ Partial Public Class FrmGlobalSearch
         tbKODOP.Text = tbKODOP.Text.Trim
         ' The currency list counts only by its text. A blank text is treated as no currency
         ' filter.
-        If cmbGroups.SelectedValue = -1 AndAlso cmbResidents.SelectedValue = 0 AndAlso tbOPL_U_ISB_ID.Text.Length = 0 AndAlso tbOPL_D_LOAD.Text.Length = 0 AndAlso tbOPL_D_LOAD_END.Text.Length = 0 AndAlso tbD_REFER.Text.Length = 0 AndAlso tbD_REFER_END.Text.Length = 0 AndAlso tbKODOP.Text.Length = 0 AndAlso cmbOPL_VAL.Text.Length = 0 AndAlso tbOPL_SUM.Text.Length = 0 Then
+        If If(cmbGroups.SelectedValue, -1) = -1 AndAlso cmbResidents.SelectedValue = 0 AndAlso tbOPL_U_ISB_ID.Text.Length = 0 AndAlso tbOPL_D_LOAD.Text.Length = 0 AndAlso tbOPL_D_LOAD_END.Text.Length = 0 AndAlso tbD_REFER.Text.Length = 0 AndAlso tbD_REFER_END.Text.Length = 0 AndAlso tbKODOP.Text.Length = 0 AndAlso cmbOPL_VAL.Text.Length = 0 AndAlso tbOPL_SUM.Text.Length = 0 Then
             Message.Information("Задайте критерии отбора для поиска информации.", "")
         Else
             Dim CMD As SqlClient.SqlCommand = Current.Sql.NewSqlCommand("dbo.FIND_OPLATA", CommandType.StoredProcedure)

@@ -182,6 +182,7 @@ Partial Public Class FrmMainNew
 
         ' CLOSE:
         If appStart = False Then
+            SaveStartDocuments()
             ' When the branch change is declined, the window keeps the current branch untouched.
             If Not Bank.ChangeFilial() Then Exit Sub
             ' The search window belongs to the previous branch, so it is closed before switching.

@@ -217,9 +217,9 @@ Partial Public Class FrmPereofAllPS
             Return True
         Catch ex As Exception
             If Not String.IsNullOrEmpty(ex.Message) Then BCCAS.Message.Warning(ex.Message, Me.Text)
-            ' The tab that failed is opened so the focused control is visible.
+            ' The tab that failed is opened so the focused control is visible; a text is selected in it, the UK list is focused.
             tabPS_Pereof.SelectedTab = tpg
-            SelectTextInControl(ctrl)
+            If ctrl Is gridPS Then gridPS.Focus() Else SelectTextInControl(ctrl)
             Return False
         End Try
     End Function

@@ -515,6 +515,7 @@ Partial Public Class FrmSTAT_ES
         End If
 
         '3. Попытка записи в таблицу STAT_ES_DETAILS
+        If arError.Length = 0 Then iRES_ESSF = "0 – электронное сообщение принято"
         If arError.Length > 0 Then
             ' When there are errors, empty header values fall back to the file list row for iRow,
             ' so the file record can still be saved. FileLegth is the column name as it stands.
@@ -560,7 +561,7 @@ Partial Public Class FrmSTAT_ES
             cmdSTAT_ES_INSERT.Parameters.Add(New SqlClient.SqlParameter("@RCP_ESSF_REGN_B", IIf(sRCP_ESSF_REGN_B.Trim.Length > 0, sRCP_ESSF_REGN_B.Trim, DBNull.Value)))
             cmdSTAT_ES_INSERT.Parameters.Add(New SqlClient.SqlParameter("@RCP_ESSF_FIL_B", IIf(sRCP_ESSF_FIL_B.Trim.Length > 0, sRCP_ESSF_FIL_B.Trim, DBNull.Value)))
             cmdSTAT_ES_INSERT.Parameters.Add(New SqlClient.SqlParameter("@NFILE_ESSF", IIf(sNFILE_ESSF.Trim.Length > 0, sNFILE_ESSF.Trim, DBNull.Value)))
-            ' Only the first character is sent, and iRES_ESSF is never reassigned in this method.
+            ' Only the first character is sent: "0" accepted (no error found), "1" not accepted.
             cmdSTAT_ES_INSERT.Parameters.Add(New SqlClient.SqlParameter("@REZ_ESSF", IIf(iRES_ESSF.Trim.Length > 0, iRES_ESSF.Trim.Substring(0, 1), DBNull.Value)))
             ' The file record takes the operator from the form controls. The OPER and TEL_OPER
             ' from the XML go to STAT_INSERT.

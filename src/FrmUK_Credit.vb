@@ -48,10 +48,9 @@ Partial Public Class FrmUK_Credit
 #Region "FrmUK_Credit"
 #Region "VIOLATIONS"
     ''' <summary>
-    ''' This DataSet is declared without New, so it is Nothing until something assigns it. Reading
-    ''' its Tables before that throws NullReferenceException.
+    ''' The result sets of the norm check (PS_CHECK_VIOLATIONS), cleared and filled on each check.
     ''' </summary>
-    Dim DS_VIOLATIONS As System.Data.DataSet
+    Dim DS_VIOLATIONS As New System.Data.DataSet
 #End Region
 #Region "MOD"
     ''' <summary>

@@ -165,7 +165,7 @@ Partial Module VK
             ' An empty string is sent as NULL. PRIZ_138, KODOP and DIRECTION are sent as given,
             ' even when empty.
             .AddWithValue("@TYPE", If(pTYPE.Length > 0, pTYPE, DBNull.Value))
-            .AddWithValue("@VID_KONTR", If(pVID_KONTR.Length > 0, pVID_KONTR, DBNull.Value))
+            .AddWithValue("@VID_KONTR", If(Not String.IsNullOrEmpty(pVID_KONTR), pVID_KONTR, DBNull.Value))
         End With
 
         Dim result = BCCAS.Security.Sql.ExecuteFunction(command, SqlDbType.Int)
@@ -196,7 +196,7 @@ Partial Module VK
             .AddWithValue("@KODOP", pKODOP)
             .AddWithValue("@DIRECTION", pDIRECTION)
             .AddWithValue("@TYPE", If(pTYPE.Length > 0, pTYPE, DBNull.Value))
-            .AddWithValue("@VID_KONTR", If(pVID_KONTR.Length > 0, pVID_KONTR, DBNull.Value))
+            .AddWithValue("@VID_KONTR", If(Not String.IsNullOrEmpty(pVID_KONTR), pVID_KONTR, DBNull.Value))
         End With
 
         Dim result = BCCAS.Security.Sql.ExecuteFunction(command, SqlDbType.Int)
@@ -210,7 +210,7 @@ Partial Module VK
 
     ''' <summary>
     ''' Unlike the two checks above, DIRECTION is optional here and becomes NULL when empty. Every
-    ''' string read with .Length must not be Nothing.
+    ''' string read with .Length must not be Nothing (VID_KONTR, Nothing without a contract, goes as NULL).
     ''' </summary>
     Public Function CheckSPR_CONFIRMForRaspredToOplata(pKODD As String, _
                                    pDIRECTION As String, _
@@ -226,7 +226,7 @@ Partial Module VK
             .AddWithValue("@DIRECTION", If(pDIRECTION.Length > 0, pDIRECTION, DBNull.Value))
             .AddWithValue("@TYPE", If(pTYPE.Length > 0, pTYPE, DBNull.Value))
             .AddWithValue("@PR_PERERAB", If(pPR_PERERAB.Length > 0, pPR_PERERAB, DBNull.Value))
-            .AddWithValue("@VID_KONTR", If(pVID_KONTR.Length > 0, pVID_KONTR, DBNull.Value))
+            .AddWithValue("@VID_KONTR", If(Not String.IsNullOrEmpty(pVID_KONTR), pVID_KONTR, DBNull.Value))
         End With
 
         Dim result = BCCAS.Security.Sql.ExecuteFunction(command, SqlDbType.Int)

@@ -18,8 +18,12 @@ Namespace BCCAS.Application
             System.Windows.Forms.Application.DoEvents()
         End Sub
 
+        ''' <summary>Closes the program's windows without asking them again (their FormClosing is not raised: the
+        ''' program asks before it calls Exit); the message loop ends with its main window.</summary>
         Public Sub [Exit]()
-            System.Windows.Forms.Application.Exit()
+            For Each window In System.Windows.Forms.Application.OpenForms.Cast(Of Form)().ToList()
+                window.Dispose()
+            Next
         End Sub
 
         Public ReadOnly Property OpenForms As FormCollection
@@ -71,8 +75,9 @@ Namespace BCCAS.Application
             MessageBox.Show(NameWithMainVersion, Name, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Sub
 
+        ''' <summary>As ApplicationFunctions.Exit.</summary>
         Public Shared Sub [Exit]()
-            System.Windows.Forms.Application.Exit()
+            ApplicationFunctions.Exit()
         End Sub
 
         Public Shared Sub DoEvents()

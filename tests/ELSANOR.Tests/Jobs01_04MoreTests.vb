@@ -28,7 +28,8 @@ Public Class Jobs01_04MoreTests
         Run(main, "toolActions_ItemClicked", main.toolActions, New ToolStripItemClickedEventArgs(button))
     End Sub
 
-    ' 1.3 Файл → Поиск документов: a client found by its INN alone is opened in the clients' register.
+    ' 1.3 Файл → Поиск документов: a search without criteria is refused; a client found by its INN alone is opened in
+    ' the clients' register.
     <Fact>
     Public Sub GlobalSearch_FindsAClientByInnAndOpensIt()
         Dim inn = "78" & New Random().Next(10000000, 99999999)
@@ -41,6 +42,9 @@ Public Class Jobs01_04MoreTests
                 Run(main, "mnuFind_Click")
                 Dim search = FFrmSearch
                 search.tabGlobalSearch.SelectedTab = search.tabResident
+                ' With no criterion the search is refused.
+                search.btnFindResident.PerformClick()
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Задайте критерии отбора для поиска информации."))
                 search.tbINN.Text = inn
                 search.btnFindResident.PerformClick()
                 Assert.Equal({found}, search.GridResidents.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("RESIDENT_ID").Value)).ToArray())

@@ -195,13 +195,15 @@ Public Class Jobs02_SettingsTests
         End Try
     End Sub
 
-    ' 2.7 Дата принятия уполномоченным банком в СПД: saved under the SPD key only.
+    ' 2.7 Дата принятия уполномоченным банком в СПД: saved under the SPD key only; the box reads as the menu item.
     <Fact>
     Public Sub AcceptanceDate_SavedForTheChosenCertificate()
         SetPrivateIni(gAppName, "SVO_Fill_D_ACCEPT", "0", gBCCASSETFileName)
         Dim main = MainWindow()
+        Dim caption As String = Nothing
         Using answers = New ModalAnswers().Answer(Of FrmPrintSPR)(
             Sub(f)
+                caption = f.chkSPD_D_ACCEPT.Text
                 f.chkSPD_D_ACCEPT.Checked = True
                 f.btnSave.PerformClick()
             End Sub)
@@ -211,6 +213,7 @@ Public Class Jobs02_SettingsTests
                 CloseMainWindow()
             End Try
         End Using
+        Assert.Equal("Печать даты принятия уполномоченным банком", caption)
         Assert.True(gSPD_Fill_D_ACCEPT)
         Assert.Equal("1", Ini("SPD_Fill_D_ACCEPT"))
         Assert.Equal("0", Ini("SVO_Fill_D_ACCEPT"))

@@ -183,6 +183,8 @@ Public Class Jobs06_UkMoreTests
                                        End Sub), DialogResult.Yes)
 
             Assert.Equal("Информация о постановке на учёт кредитного договора добавлена в базу данных.", jobs.Messages.Last())
+            ' The card's check of the norms ran (PS_CHECK_VIOLATIONS).
+            Assert.DoesNotContain(jobs.Messages, Function(m) m.Contains("PS_CHECK_VIOLATIONS"))
             Dim uk = jobs.Rows("UK_SELECT", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single()
             Assert.Matches("^" & Common.gBaseDate.ToString("yyMM") & "[0-9]{4}/1000/0000/5/1$", CStr(uk("N_PS")))
             Assert.Equal(dog, CInt(uk("DOG_ID")))

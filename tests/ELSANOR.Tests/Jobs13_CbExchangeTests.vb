@@ -298,13 +298,14 @@ Public Class Jobs13_CbExchangeTests
     End Sub
 
     ' 13.21 4498-У → Выявление нарушений: detection for the chosen period is run and its violations listed, those of
-    ' another period not.
+    ' another period not; «Экспорт в Excel» writes the list to a workbook.
     <Fact>
     Public Sub Violations_DetectionListsThePeriodsViolations()
         Dim nPs As String = Nothing, psID As Integer
         Dim client = ClientWithUk(nPs, psID)
         Dim listed As New List(Of Integer)
         Dim ids As New List(Of Integer)
+        Dim exported As New List(Of String)
         Dim main = MainWindow()
         Using answers = New ModalAnswers().Answer(Of Frm4498U)(
             Sub(f)
@@ -319,6 +320,13 @@ Public Class Jobs13_CbExchangeTests
                 f.BtnRunFilter.PerformClick()
                 Dim grid = Field(Of DataGridView)(f, "GridVIOL")
                 listed.AddRange(grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("VIOLATION_ID").Value)))
+                Dim before = Directory.GetFiles(Path.GetTempPath(), "АСВКБ_нарушения_*.xlsx")
+                Try
+                    Run(f, "btnExportToExcel_Click")
+                Catch ex As ComponentModel.Win32Exception
+                    ' No program on this machine opens the workbook written.
+                End Try
+                exported.AddRange(Directory.GetFiles(Path.GetTempPath(), "АСВКБ_нарушения_*.xlsx").Except(before))
             End Sub)
             answers.Yes = True
             Try
@@ -330,6 +338,10 @@ Public Class Jobs13_CbExchangeTests
         End Using
         Assert.Contains(ids(0), listed)
         Assert.DoesNotContain(ids(1), listed)
+        Using book As New ClosedXML.Excel.XLWorkbook(exported.Single())
+            Assert.Equal(listed.Count + 1, book.Worksheet(1).RowsUsed().Count())
+        End Using
+        File.Delete(exported.Single())
     End Sub
 
     ' 13.22 Выявление нарушений → «Добавить» → «Добавить нарушение»: a violation entered by hand for the client, with the

@@ -112,10 +112,9 @@ Public Class Jobs14_FtsTests
                     For Each r As DataGridViewRow In f.GridDoc.Rows
                         listed.Add(CStr(r.Cells("FileName").Value))
                     Next
-                    ' An error receipt for an archive can be asked for once the archive is named.
-                    Assert.False(f.btnMakeErrKvitARJ.Enabled)
+                    ' No error receipt for an archive can be asked for: the program knows no reason to give in it.
                     f.tbARJName.Text = Path.Combine(esDir, "ESDT_1000_0000_000001.ARJ")
-                    Assert.True(f.btnMakeErrKvitARJ.Enabled)
+                    Assert.False(f.btnMakeErrKvitARJ.Enabled)
                     ' The receipts folder is chosen anew (the folder dialog opens at the saved one).
                     Common.gPathToFTS_1459PP_KVIT = chosenDir
                     f.BtnFolderBrowserKVIT.PerformClick()
@@ -138,6 +137,8 @@ Public Class Jobs14_FtsTests
         Dim ourRow = details.Single(Function(r) r("NFILE_ESDT").ToString() = ours)
         Dim foreignRow = details.Single(Function(r) r("NFILE_ESDT").ToString() = foreign)
         Assert.Equal(nPc, CStr(ourRow("N_PC")))
+        ' Our ES is recorded as accepted, the other's as not.
+        Assert.Equal({"0", "1"}, {CStr(ourRow("REZ_ESDT")), CStr(foreignRow("REZ_ESDT"))})
         ' The DT of the right bank's ES is stored; the other's errors are kept instead.
         Assert.Equal(New String() {}, Rows(db.ConnectionString(), "GTD_ES_ERROR_SELECT", "@GTD_ARJ_FTS_DETAILS_ID", ourRow("GTD_ARJ_FTS_DETAILS_ID")).Rows.Cast(Of DataRow).Select(Function(r) r("KOD").ToString()).ToArray())
         Assert.Contains(Rows(db.ConnectionString(), "GTD_SELECT").Rows.Cast(Of DataRow), Function(r) r("GTD_ARJ_FTS_DETAILS_ID").ToString() = CStr(ourRow("GTD_ARJ_FTS_DETAILS_ID")))
@@ -150,6 +151,7 @@ Public Class Jobs14_FtsTests
             Assert.Contains("<NFILE_ESDT>" & CStr(row("NFILE_ESDT")) & "</NFILE_ESDT>", body)
             Assert.Equal(row Is foreignRow, body.Contains("<KOD_ERR_ESDT>017</KOD_ERR_ESDT>"))
             Assert.Equal(row Is ourRow, Not body.Contains("<ERRORS_ESDT"))
+            Assert.Contains(If(row Is ourRow, "<REZ_ESDT>0</REZ_ESDT>", "<REZ_ESDT>1</REZ_ESDT>"), body)
         Next
         Dim protocol = File.ReadAllText(Directory.GetFiles(protocols).Single(), Text.Encoding.Default)
         Assert.Contains(esDir, protocol)
@@ -181,10 +183,8 @@ Public Class Jobs14_FtsTests
                     For Each r As DataGridViewRow In f.GridDoc.Rows
                         listed.Add(CStr(r.Cells("FileName").Value))
                     Next
-                    ' An error receipt for an archive can be asked for once the archive is named.
-                    Assert.False(f.btnMakeErrKvitARJ.Enabled)
                     f.tbARJName.Text = Path.Combine(esDir, "ESDT_1000_0000_000001.ARJ")
-                    Assert.True(f.btnMakeErrKvitARJ.Enabled)
+                    Assert.False(f.btnMakeErrKvitARJ.Enabled)
                     f.GridDoc.ChooseAllRows(True)
                     f.btnSaveES.PerformClick()
                 End Sub)
@@ -201,6 +201,7 @@ Public Class Jobs14_FtsTests
         Dim details = Rows(db.ConnectionString(), "STAT_ARJ_FTS_DETAILS_SELECT").Rows.Cast(Of DataRow)
         Dim ourRow = details.Single(Function(r) r("NFILE_ESSF").ToString() = ours)
         Dim foreignRow = details.Single(Function(r) r("NFILE_ESSF").ToString() = foreign)
+        Assert.Equal({"0", "1"}, {CStr(ourRow("REZ_ESSF")), CStr(foreignRow("REZ_ESSF"))})
         Assert.Equal(New String() {}, Rows(db.ConnectionString(), "STAT_ES_ERROR_SELECT", "@STAT_ARJ_FTS_DETAILS_ID", ourRow("STAT_ARJ_FTS_DETAILS_ID")).Rows.Cast(Of DataRow).Select(Function(r) r("KOD").ToString()).ToArray())
         Assert.Equal({"16"}, Rows(db.ConnectionString(), "STAT_ES_ERROR_SELECT", "@STAT_ARJ_FTS_DETAILS_ID", foreignRow("STAT_ARJ_FTS_DETAILS_ID")).Rows.Cast(Of DataRow).Select(Function(r) r("KOD").ToString()).ToArray())
         ' The statistical form of the right bank's ES is stored.
@@ -212,6 +213,7 @@ Public Class Jobs14_FtsTests
             Assert.Contains("<NFILE_ESSF>" & CStr(row("NFILE_ESSF")) & "</NFILE_ESSF>", body)
             Assert.Equal(row Is foreignRow, body.Contains("<KOD_ERR_ESSF>016</KOD_ERR_ESSF>"))
             Assert.Equal(row Is ourRow, Not body.Contains("<ERRORS_ESSF"))
+            Assert.Contains(If(row Is ourRow, "<REZ_ESSF>0</REZ_ESSF>", "<REZ_ESSF>1</REZ_ESSF>"), body)
         Next
         Dim protocol = File.ReadAllText(Directory.GetFiles(protocols).Single(), Text.Encoding.Default)
         Assert.Contains(esDir, protocol)

@@ -160,9 +160,26 @@ Namespace BCCAS.Data
         End Property
     End Class
 
-    ''' <summary>A check box column.</summary>
+    ''' <summary>A check box column; a cell without a value shows (and reads as) unchecked.</summary>
     Public Class GridViewDisableCheckBoxColumn
         Inherits DataGridViewCheckBoxColumn
+
+        Public Sub New()
+            CellTemplate = New GridViewDisableCheckBoxCell()
+        End Sub
+    End Class
+
+    ''' <summary>The cell of GridViewDisableCheckBoxColumn: NULL is formatted as False (Mono gives DBNull).</summary>
+    Public Class GridViewDisableCheckBoxCell
+        Inherits DataGridViewCheckBoxCell
+
+        Protected Overrides Function GetFormattedValue(value As Object, rowIndex As Integer, ByRef cellStyle As DataGridViewCellStyle,
+                                                       valueTypeConverter As System.ComponentModel.TypeConverter,
+                                                       formattedValueTypeConverter As System.ComponentModel.TypeConverter,
+                                                       context As DataGridViewDataErrorContexts) As Object
+            If value Is Nothing OrElse IsDBNull(value) Then value = False
+            Return MyBase.GetFormattedValue(value, rowIndex, cellStyle, valueTypeConverter, formattedValueTypeConverter, context)
+        End Function
     End Class
 
 End Namespace

@@ -48,7 +48,7 @@ Namespace BCCAS.Data
 
         Public ReadOnly Property VisibleColumnCount As Integer
             Get
-                Return Columns.GetColumnCount(DataGridViewElementStates.Visible)
+                Return Columns.Cast(Of DataGridViewColumn)().Count(Function(c) c.Visible)
             End Get
         End Property
 
@@ -151,6 +151,10 @@ Namespace BCCAS.Data
                 If table IsNot Nothing AndAlso Not String.IsNullOrEmpty(_filter) Then table.DefaultView.RowFilter = _filter
                 ' Bound through a BindingSource, as the callers that export the grid's rows read it.
                 DataSource = If(table Is Nothing, Nothing, New BindingSource(table, ""))
+                ' A bound column takes the type of its table column, which Mono leaves unset.
+                For Each column As DataGridViewColumn In Columns
+                    If table IsNot Nothing AndAlso column.ValueType Is Nothing AndAlso table.Columns.Contains(column.DataPropertyName) Then column.ValueType = table.Columns(column.DataPropertyName).DataType
+                Next
                 If sortColumn IsNot Nothing AndAlso sortColumn.DataGridView Is Me AndAlso table IsNot Nothing AndAlso
                    table.Columns.Contains(sortColumn.DataPropertyName) Then Sort(sortColumn, sortDirection)
 
@@ -163,7 +167,8 @@ Namespace BCCAS.Data
 
                 Dim target As Integer = If(key Is Nothing, -1, GetFirstRowIndex(key, 0))
                 If target < 0 AndAlso Rows.Count > 0 Then
-                    If sel = RowSelect.None OrElse sel.HasFlag(RowSelect.DoNotSelect) OrElse sel.HasFlag(RowSelect.Skip) OrElse sel.HasFlag(RowSelect.Ignore) Then
+                    If Not settings.HasFlag(UpdateSettings.SelectFirstRow) AndAlso
+                       (sel = RowSelect.None OrElse sel.HasFlag(RowSelect.DoNotSelect) OrElse sel.HasFlag(RowSelect.Skip) OrElse sel.HasFlag(RowSelect.Ignore)) Then
                         target = -1
                     ElseIf sel.HasFlag(RowSelect.Last) Then
                         target = Rows.Count - 1

@@ -12,8 +12,9 @@ Namespace BCCAS.Data
     Public Delegate Sub MethodInvoker()
 
     ''' <summary>Which row becomes current after GridView.UpdateDataSource when the key given is not found (or none is given).
-    ''' None and its kin leave no current row; the first-row kinds take the first row; Last the last; every other kind
-    ''' keeps the row that was current (by its key columns, else by its index).</summary>
+    ''' None and its kin leave no current row (unless UpdateSettings.SelectFirstRow is given); the first-row kinds take the
+    ''' first row; Last the last; every other kind keeps the row that was current (by its key columns, else by its index).
+    ''' Список, the reload of every register by «Обновить», includes Return: a list keeps its place.</summary>
     <Flags>
     Public Enum RowSelect As Long
         None = 0
@@ -58,11 +59,11 @@ Namespace BCCAS.Data
         ResetChoose = 1L << 38
         ResetChooseAndFind = 1L << 39
         All = 1L << 40
-        Список = 1L << 41
+        Список = 1L << 41 Or [Return]
     End Enum
 
     ''' <summary>What GridView.UpdateDataSource keeps besides the data. KeepSelection keeps the chosen rows (by key);
-    ''' SelectFirstRow takes the first row. The sort and filter of the grid are always kept.</summary>
+    ''' SelectFirstRow takes the first row, whatever the RowSelect. The sort and filter of the grid are always kept.</summary>
     <Flags>
     Public Enum UpdateSettings
         None = 0

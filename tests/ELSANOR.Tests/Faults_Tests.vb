@@ -1,0 +1,216 @@
+' Faults seen by use (notes/verification.md section 3 and 2.5): each job run from its window as a user runs it, where
+' the program's code or a stand-in written for it stopped it on good input.
+Imports System.IO
+
+<Collection("Database")>
+Public Class Faults_Tests
+    Private ReadOnly db As DatabaseFixture
+
+    Public Sub New(db As DatabaseFixture)
+        Me.db = db
+    End Sub
+
+    Private Function NewClient(prefix As String) As Tuple(Of Integer, String)
+        Dim name = "ООО «" & prefix & " " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
+        Return Tuple.Create(Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@TYPE", "U"), name)
+    End Function
+
+    ''' <summary>Makes the client current as the main window's «Клиент Банка» combo does; it must not be the list's first.</summary>
+    Private Shared Sub Choose(main As FrmMainNew, client As Integer)
+        main.cmbResidents.SelectedValue = client
+        Run(main, "cmbResidents_SelectionChangeCommitted")
+        Assert.True(main.cmbResidents.SelectedIndex > 0)
+        Assert.Equal(client, MDI.CurrentID.RESIDENT_ID)
+    End Sub
+
+    ' 1.8 Файл → Выход answered «Да»: VK_Exit saves the settings and calls the platform's Exit, which closes the main
+    ' window without asking again (the window's FormClosing cancels and asks: the program would leave only after a
+    ' «Да» then a «Нет»). VK_Exit then ends the process (Environment.Exit), which a test cannot run.
+    <Fact>
+    Public Sub Exit_ConfirmedLeavesWithoutAskingAgain()
+        Dim main = MainWindow()
+        ShowMain(main)
+        Try
+            Using answers As New ModalAnswers()
+                BCCAS.Current.Application.Exit()
+                Application.DoEvents()
+                Assert.Empty(answers.Texts)
+            End Using
+            Assert.True(main.IsDisposed)
+        Finally
+            If main.IsDisposed Then FFrmMain = Nothing Else CloseMainWindow()
+        End Try
+    End Sub
+
+    ' 1.1 The client chosen is where the bank opens again: after a change of branch and back, and at the next start
+    ' after leaving (SaveAndExit, as VK_Exit calls it).
+    <Fact>
+    Public Sub StartClient_KeptAcrossABranchChangeAndTheNextStart()
+        NewClient("Начало")
+        Dim before = NewClient("Начало").Item1
+        Dim atExit = NewClient("Начало").Item1
+        Dim main = MainWindow()
+        Try
+            ShowMain(main)
+            Choose(main, before)
+            Using answers = New ModalAnswers() With {.Yes = True}
+                Run(main, "mnuBanks_Click")
+                Run(main, "mnuBanks_Click")
+            End Using
+            Assert.Equal(1, BCCAS.Current.Bank.ID)
+            Assert.Equal(before, MDI.CurrentID.RESIDENT_ID)
+            Choose(main, atExit)
+            SaveAndExit()
+        Finally
+            If BCCAS.Current.Bank.ID <> 1 Then
+                Using answers = New ModalAnswers() With {.Yes = True}
+                    BCCAS.Bank.ChangeFilial()
+                End Using
+            End If
+            CloseMainWindow()
+        End Try
+        main = MainWindow()
+        Try
+            ShowMain(main)
+            Assert.Equal(atExit, MDI.CurrentID.RESIDENT_ID)
+        Finally
+            BCCAS.Current.Inifile.Write("1_StartKlient", 0)
+            BCCAS.Current.Inifile.Write("2_StartKlient", 0)
+            CloseMainWindow()
+        End Try
+    End Sub
+
+    ' 4.6 «Обновить информацию» keeps the client chosen in the main window current.
+    <Fact>
+    Public Sub Refresh_KeepsTheChosenClient()
+        NewClient("Обновление")
+        Dim chosen = NewClient("Обновление").Item1
+        Dim main = MainWindow()
+        Try
+            ShowMain(main)
+            Choose(main, chosen)
+            Run(main, "toolActions_ItemClicked", main.toolActions, New ToolStripItemClickedEventArgs(main.btnRefresh))
+            Assert.Equal(chosen, MDI.CurrentID.RESIDENT_ID)
+        Finally
+            CloseMainWindow()
+        End Try
+    End Sub
+
+    ' 12.1 Информер: a message whose status was never set reads as shown (the right-click offers to hide it), and
+    ' «Сформировать файл MS Excel» writes the messages of the kind into a workbook.
+    <Fact>
+    Public Sub Informer_MessageWithoutStatusOffersToHideItAndGoesToExcel()
+        Dim description = "Без статуса " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Rows(db.ConnectionString(), "VK_INFORMER_INSERT", "@INF_ID", 9000 + New Random().Next(999), "@MSG_TYPE", 2, "@MSG_TYPE_NAME", "Предупреждение",
+             "@DESCRIPTION", description, "@DOC_TYPE", "PS", "@DOC_TYPE_NAME", "УК", "@NAMER", "ООО «Информер»")
+        Dim offered As String = Nothing
+        Dim before = Directory.GetFiles(Path.GetTempPath(), "Книга*.xlsx").ToList()
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmVK_INFORMER)(
+                Sub(f)
+                    Dim kind = f.gridVK_INFORM_MAIN.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("MAIN_DESCRIPTION").Value) = description)
+                    f.gridVK_INFORM_MAIN.CurrentCell = kind.Cells("MAIN_DESCRIPTION")
+                    f.gridVK_INFORM.CurrentCell = f.gridVK_INFORM.Rows(0).Cells("NAMER")
+                    Run(f, "cntMnuVK_Informer_Opening", f.cntMnuVK_Informer, New ComponentModel.CancelEventArgs())
+                    offered = f.MnuSetStatus.Text
+                    Run(f, "btnOpenInExcel_Click")
+                End Sub)
+                Run(main, "mnuInfOpen_Click")
+                Assert.True(answers.Texts.Count = 0, String.Join(" | ", answers.Texts))
+            End Using
+        Finally
+            CloseMainWindow()
+        End Try
+        Assert.Equal("Не отображать информационное сообщение", offered)
+        Dim written = Directory.GetFiles(Path.GetTempPath(), "Книга*.xlsx").Except(before).Where(
+            Function(f)
+                Using book As New ClosedXML.Excel.XLWorkbook(f)
+                    Return book.Worksheet(1).CellsUsed().Any(Function(c) c.GetString() = description)
+                End Using
+            End Function).ToList()
+        Assert.Single(written)
+        File.Delete(written(0))
+    End Sub
+
+    ' 16.2 Mass change of UK information with no UK chosen: the user is told so and stays in the window.
+    <Fact>
+    Public Sub MassChange_WithNoUkChosenSaysSo()
+        Dim client = NewClient("Без УК")
+        Dim protocols = gPathProtokol
+        Dim main = MainWindow()
+        gPathProtokol = Path.GetTempPath()
+        Try
+            Using answers = New ModalAnswers()
+                answers.Answer(Of FrmPereofAllPS)(
+                    Sub(f)
+                        f.rbPEREOF_OSN_p8_8.Checked = True
+                        f.tbD_PS_MOD.Text = Format(gBaseDate, "dd.MM.yyyy")
+                        f.tbD_END_NEW.Text = "31.12.2027"
+                        f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(client.Item2)
+                        Run(f, "btnPereof_Click")
+                    End Sub)
+                Run(main, "mnuMassPereof_Click")
+                Assert.True(answers.Texts.Count = 1 AndAlso answers.Texts(0).Contains("Не выбран ни один УК для внесения изменений."), String.Join(" | ", answers.Texts))
+            End Using
+        Finally
+            gPathProtokol = protocols
+            CloseMainWindow()
+        End Try
+    End Sub
+
+    ' 16.23 «Распределение платежей» for a payment made without a contract: the window of its distribution over PD
+    ' opens on the payment.
+    <Fact>
+    Public Sub DistributePayment_WithoutAContractOpens()
+        Dim client = NewClient("Без контракта")
+        Dim paid = Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client.Item1, "@DIRECTION", "1", "@KODOP", "10100",
+                          "@D_REFER", New Date(2026, 1, 20), "@VALK", "840", "@SUMK", 500D)
+        Dim opened = False
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers()
+                answers.Answer(Of FrmRaspOplata)(
+                    Sub(f)
+                        f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(client.Item2)
+                        f.gridOplata.CurrentCell = f.gridOplata.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("OPL_ID").Value) = paid).Cells("OPL_ID")
+                        Run(f, "btnRaspPD_Click")
+                    End Sub)
+                answers.Answer(Of FrmRaspOplataSPR_CONFIRM)(Sub(f) opened = True)
+                Run(main, "mnuRaspredOplata_Click")
+                Assert.True(answers.Texts.Count = 0, String.Join(" | ", answers.Texts))
+            End Using
+        Finally
+            CloseMainWindow()
+        End Try
+        Assert.True(opened)
+    End Sub
+
+    ' 11.34 Задолженность по основному долгу по учтённым УК: a date that is no date («31.13.2026») is refused as its
+    ' field refuses it, and no report is opened.
+    <Fact>
+    Public Sub DebtByUK_RefusesAnInvalidDate()
+        NewClient("Заёмщик")
+        Dim viewers = -1
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmPS_ZADOL)(
+                Sub(f)
+                    f.txtDSOST.Text = "31.13.2026"
+                    f.RadioBtnPrintWindow.Checked = True
+                    Run(f, "btnPrint_Click")
+                    viewers = Application.OpenForms.OfType(Of FrmReportViewer)().Count()
+                    ' The user puts the date right before leaving (the field would not let the focus go otherwise).
+                    f.txtDSOST.Text = Format(gBaseDate, "dd.MM.yyyy")
+                End Sub)
+                Run(main, "mnuZadolUK_Click")
+                Assert.True(answers.Texts.Count = 1 AndAlso answers.Texts(0).Contains("Неверное значение даты."), String.Join(" | ", answers.Texts))
+            End Using
+        Finally
+            Jobs12_ToDoTests.CloseViewers()
+            CloseMainWindow()
+        End Try
+        Assert.Equal(0, viewers)
+    End Sub
+
+End Class
