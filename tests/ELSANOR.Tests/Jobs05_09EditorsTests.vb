@@ -453,7 +453,8 @@ Public Class Jobs05_09EditorsTests
                     Assert.Contains("Формирование XML-файла выполнено.", answers.Texts(0))
                 End Using
                 Assert.StartsWith("PS24020001_1481_0000_1_1_", name)
-                Dim xml = IO.File.ReadAllText(IO.Path.Combine(folder, name), Text.Encoding.GetEncoding(1251))
+                Dim xml = Text.Encoding.GetEncoding(1251).GetString(IO.File.ReadAllBytes(IO.Path.Combine(folder, name)))
+                Assert.StartsWith("<?xml version=""1.0"" encoding=""windows-1251""?>", xml)
                 Assert.Contains("Lieferant GmbH", xml)
                 Assert.Contains("ГЕРМАНИЯ", xml)
             End Using

@@ -106,6 +106,7 @@ Public Class Jobs14_FtsTests
                     f.BtnFolderBrowserKVIT.PerformClick()
                     Assert.Equal(chosenDir, f.tbPathToKVIT.Text)
                     f.GridDoc.ChooseAllRows(True)
+                    f.cmbFIO.Text = "Петрова"
                     f.btnSaveES.PerformClick()
                 End Sub)
                 answers.Yes = True
@@ -133,8 +134,9 @@ Public Class Jobs14_FtsTests
         ' Each ES has its receipt in the receipts folder, stored with it; the error is named in the other's receipt.
         For Each row In {ourRow, foreignRow}
             Dim kvit = Path.Combine(chosenDir, CStr(Rows(db.ConnectionString(), "GTD_ARJ_FTS_DETAILS_SELECT", "@NFILE_ESDT", row("NFILE_ESDT")).Rows(0)("KVIT_FILENAME")))
-            Dim body = File.ReadAllText(kvit, Text.Encoding.Default)
+            Dim body = Text.Encoding.GetEncoding(1251).GetString(File.ReadAllBytes(kvit))
             Assert.Contains("<NFILE_ESDT>" & CStr(row("NFILE_ESDT")) & "</NFILE_ESDT>", body)
+            Assert.Contains("<OPER>Петрова</OPER>", body)
             Assert.Equal(row Is foreignRow, body.Contains("<KOD_ERR_ESDT>017</KOD_ERR_ESDT>"))
             Assert.Equal(row Is ourRow, Not body.Contains("<ERRORS_ESDT"))
         Next
@@ -173,6 +175,7 @@ Public Class Jobs14_FtsTests
                     f.tbARJName.Text = Path.Combine(esDir, "ESDT_1000_0000_000001.ARJ")
                     Assert.True(f.btnMakeErrKvitARJ.Enabled)
                     f.GridDoc.ChooseAllRows(True)
+                    f.cmbFIO.Text = "Петрова"
                     f.btnSaveES.PerformClick()
                 End Sub)
                 Run(main, "MnuSTAT_ES_Click")
@@ -195,8 +198,9 @@ Public Class Jobs14_FtsTests
 
         For Each row In {ourRow, foreignRow}
             Dim kvit = Path.Combine(kvitDir, CStr(Rows(db.ConnectionString(), "STAT_ARJ_FTS_DETAILS_SELECT", "@NFILE_ESSF", row("NFILE_ESSF")).Rows(0)("KVIT_FILENAME")))
-            Dim body = File.ReadAllText(kvit, Text.Encoding.Default)
+            Dim body = Text.Encoding.GetEncoding(1251).GetString(File.ReadAllBytes(kvit))
             Assert.Contains("<NFILE_ESSF>" & CStr(row("NFILE_ESSF")) & "</NFILE_ESSF>", body)
+            Assert.Contains("<OPER>Петрова</OPER>", body)
             Assert.Equal(row Is foreignRow, body.Contains("<KOD_ERR_ESSF>016</KOD_ERR_ESSF>"))
             Assert.Equal(row Is ourRow, Not body.Contains("<ERRORS_ESSF"))
         Next
