@@ -228,7 +228,7 @@ Public Class Jobs16_AcceptUkTests
     ' 16.10 Archive files of VBK requests (hidden item): the request folder's files are analysed (UK number, the
     ' deregistration it names, whether it is encrypted and signed). A request as 16.9 writes it is refused for the
     ' archive as unsigned and not encrypted, signed only as not encrypted (the check's protocol names it); signed and
-    ' then encrypted, its signature and schema can no longer be read, and it goes on to the archive step.
+    ' then encrypted, its signature and schema can no longer be read, and it is packed into the archive.
     <Fact>
     Public Sub RequestArchives_OnlyTheSignedAndEncryptedRequestReachesTheArchive()
         Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "dfmvk_" & Guid.NewGuid().ToString("N"))
@@ -278,7 +278,7 @@ Public Class Jobs16_AcceptUkTests
                         said = build(signed)
                         Assert.True(said.Contains("которые не зашифрованы.") AndAlso Not said.Contains("КА"), said)
                         said = build(sealed)
-                        Assert.True(Not said.Contains("невозможно включить") AndAlso (said.Contains("не найден файл ARJ32.EXE") OrElse said.Contains("успешно сформирован")), said)
+                        Assert.True(Not said.Contains("невозможно включить") AndAlso said.Contains("успешно сформирован"), said)
                     End Sub)
                 Run(main, "mnuAcceptUKArch_Click")
             End Using
