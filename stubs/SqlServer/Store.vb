@@ -118,6 +118,8 @@ Public Class SqlStore
             If name = "SEND_LOG_VBK_4212U_INSERT" AndAlso Not args.Any(Function(a) a.Name.Equals("D_SEND", StringComparison.OrdinalIgnoreCase)) Then args.Add(New SqlArg With {.Name = "D_SEND", .Value = Now})
             Dim formed = FormedReport(name, args)
             If formed IsNot Nothing Then Return formed
+            Dim totals = ListTotals(name, args)
+            If totals IsNot Nothing Then Return totals
             If name = "VK_INFORMER_UPDATE" OrElse name = "VK_INFORMER_GET_UPDATE_RESULTS" Then Return InformerAnalysis(name, args)
             If name = "TUNER_PATH_SAVE" OrElse name = "TUNER_PATH_SAVE_ALL_BANKS" OrElse name = "TUNER_PATH_SELECT_BY_NAME" Then Return TunerPath(name, args)
             If name = "GRAFIC_FILES_LIST_CHANGE_TYPE_SAVE" OrElse name = "GRAFIC_FILES_CHANGE_TYPE_SAVE" Then Return ChangeTypeSave(name, args)
@@ -1197,6 +1199,59 @@ Public Class SqlStore
         Return res
     End Function
 
+    ''' <summary>The totals of a list report (its subreport «Итоги»): per currency (KODVAL: every VALP, VALK or KVALK of
+    ''' the rows) the sums of the rows its list procedure answers for the same filters (where the totals name them apart:
+    ''' @TYPE_35 is the list's @TYPE, @N_PS the UK of that number). A column *_VALP sums SUMP of the rows paid in the
+    ''' currency, any other SUMK of those whose contract is in it; NACH_ the credits (directions 1, 7, 8, as the payment
+    ''' card pairs them), SPIS_ the debits (2, 9, 0), RAZN_ credits less debits, SUMMA_ all, KOL_ counts the rows.
+    ''' OTCHET_SPR_CONFIRM_ITOGI's @PR_NOT_CALC '*' leaves out the PD marked not to be calculated. No rows, no currency.</summary>
+    Private Function ListTotals(name As String, args As List(Of SqlArg)) As CallResult
+        Dim list = If(name = "ITOGI_OPLATA", "OPLATA_SELECT_FOR_OTCHET", If(name = "OTCHET_SPR_CONFIRM_ITOGI", "SPR_CONFIRM_SELECT_PD_OTCHET", If(name = "OTCHET_PS_ITOGI", "OTCHET_PS", Nothing)))
+        If list Is Nothing OrElse Not procs.ContainsKey(name) Then Return Nothing
+        Dim notCalc = args.FirstOrDefault(Function(a) a.Name.Equals("PR_NOT_CALC", StringComparison.OrdinalIgnoreCase))
+        Dim listArgs As New List(Of SqlArg)
+        For Each a In args.Where(Function(x) x IsNot notCalc AndAlso Not x.IsOutput)
+            If a.Name.Equals("TYPE_35", StringComparison.OrdinalIgnoreCase) Then
+                listArgs.Add(New SqlArg With {.Name = "TYPE", .Value = a.Value})
+            ElseIf name = "ITOGI_OPLATA" AndAlso a.Name.Equals("N_PS", StringComparison.OrdinalIgnoreCase) Then
+                Dim ps = If(TypeOf a.Value Is DBNull OrElse TdsType.ToText(a.Value).Trim() = "", a.Value, Lookup("PS", "N_PS", a.Value, "PS_ID"))
+                listArgs.Add(New SqlArg With {.Name = "PS_ID", .Value = If(TypeOf ps Is DBNull AndAlso Not TypeOf a.Value Is DBNull, CObj(-1), ps)})
+            Else
+                listArgs.Add(a)
+            End If
+        Next
+        Dim listed = [Call](list, listArgs).Sets(0)
+        Dim at = Function(r As Object(), c As String) If(listed.Columns.IndexOf(c) >= 0, r(listed.Columns.IndexOf(c)), DBNull.Value)
+        Dim valk = Function(r As Object()) If(TypeOf at(r, "VALK") Is DBNull, at(r, "KVALK"), at(r, "VALK"))
+        Dim rows = listed.Rows.Where(Function(r) notCalc Is Nothing OrElse TypeOf notCalc.Value Is DBNull OrElse Normal(at(r, "PR_NOT_CALC")) <> Normal(notCalc.Value)).ToList()
+        Dim currencies = rows.SelectMany(Function(r) {at(r, "VALP"), valk(r)}).Select(Function(v) If(TypeOf v Is DBNull, "", TdsType.ToText(v).Trim())).
+                             Where(Function(v) v <> "").Distinct().OrderBy(Function(v) v, StringComparer.Ordinal).ToList()
+        Dim credit As Func(Of Object(), Boolean) = Function(r) {"1", "7", "8"}.Contains(Normal(at(r, "DIRECTION")))
+        Dim debit As Func(Of Object(), Boolean) = Function(r) {"2", "9", "0"}.Contains(Normal(at(r, "DIRECTION")))
+        Dim rs As New ResultSet()
+        rs.Columns.AddRange(procs(name).Sets(0))
+        For Each kodval In currencies
+            Dim row As New List(Of Object)
+            For Each c In rs.Columns
+                If c = "KODVAL" Then row.Add(kodval) : Continue For
+                Dim inValp = c.EndsWith("_VALP")
+                Dim own = rows.Where(Function(r) Normal(If(inValp, at(r, "VALP"), valk(r))) = Normal(kodval)).ToList()
+                Dim sum = Function(kind As Func(Of Object(), Boolean)) own.Where(kind).Sum(Function(r) Amount(at(r, If(inValp, "SUMP", "SUMK"))))
+                Select Case c.Split("_"c)(0)
+                    Case "NACH" : row.Add(sum(credit))
+                    Case "SPIS" : row.Add(sum(debit))
+                    Case "RAZN" : row.Add(sum(credit) - sum(debit))
+                    Case "KOL" : row.Add(own.Count)
+                    Case Else : row.Add(sum(Function(r) True))
+                End Select
+            Next
+            rs.Rows.Add(row.ToArray())
+        Next
+        Dim res As New CallResult()
+        res.Sets.Add(rs)
+        Return res
+    End Function
+
     ''' <summary>A report's figures the database computes and keeps (the monthly sections of 0409664, F664_4_R*_EXPORT*) are
     ''' not kept here: each list of the answer has no rows, each set of totals (every column a sum: TOTAL_*, REST_*, SUM_*)
     ''' one row of zeros, the sums of no rows.</summary>
@@ -1291,16 +1346,19 @@ Public Class SqlStore
         Dim t As Table = Nothing, ps As Table = Nothing
         If Not tables.TryGetValue("GTD", t) Then t = New Table()
         Dim uk = If(tables.TryGetValue("PS", ps), ps.Rows.FirstOrDefault(Function(r) (TypeOf Cell(r, "BANK_ID") Is DBNull OrElse Normal(Cell(r, "BANK_ID")) = Normal(passed("BANK_ID"))) AndAlso
-                                                                   Normal(Cell(r, "N_PS")) = Normal(passed("N_PC"))), Nothing)
+                                                                   passed.ContainsKey("N_PC") AndAlso Normal(Cell(r, "N_PS")) = Normal(passed("N_PC"))), Nothing)
         passed("RESIDENT_ID") = If(uk Is Nothing, CObj(0), Cell(uk, "RESIDENT_ID"))
         passed("PS_ID") = If(uk Is Nothing, CObj(0), Cell(uk, "PS_ID"))
-        t.Rows.RemoveAll(Function(r) Normal(Cell(r, "BANK_ID")) = Normal(passed("BANK_ID")) AndAlso Normal(Cell(r, "GTD_ID")) = Normal(passed("GTD_ID")))
+        If passed.ContainsKey("GTD_ID") Then t.Rows.RemoveAll(Function(r) Normal(Cell(r, "BANK_ID")) = Normal(passed("BANK_ID")) AndAlso Normal(Cell(r, "GTD_ID")) = Normal(passed("GTD_ID")))
         AddRow("GTD", t, New Dictionary(Of String, Object)(passed, StringComparer.OrdinalIgnoreCase))
         Dim res As New CallResult()
         Dim rs As New ResultSet()
         rs.Columns.AddRange({"RC", "RESIDENT_ID", "PS_ID"})
         rs.Rows.Add(New Object() {0, passed("RESIDENT_ID"), passed("PS_ID")})
         res.Sets.Add(rs)
+        For Each a In args.Where(Function(x) x.IsOutput)
+            res.Outputs(a.Name) = If(passed.ContainsKey(a.Name), passed(a.Name), CObj(0))
+        Next
         Return res
     End Function
 
@@ -1406,7 +1464,7 @@ Public Class SqlStore
     ''' out of passed): a line naming a key reads that key's row only (an id of 0, a code '' none: a new UK card, a
     ''' counterparty without a country); VID_KONTR_SELECT @TYPE 3 and 4 (the contract cards' lists) the kinds that are not
     ''' credit agreements (TYPE 2); DOGOVOR_SELECT_BY_ID's @VID_KONTR a class (1 contracts, 5 credit agreements); the
-    ''' *_LAST_NPP procedures each contract's last version.</summary>
+    ''' *_LAST_NPP procedures each contract's last version; IN_PART_SELECT_BY_PS, for a UK on a contract, the counterparties of the UK and of its contract.</summary>
     Private Function NarrowedBy(name As String, info As ProcInfo, passed As Dictionary(Of String, Object)) As Func(Of Dictionary(Of String, Object), Boolean)
         Dim keyValue = If(info.Key <> "" AndAlso Not info.Key.Contains("+") AndAlso passed.ContainsKey(info.Key), passed(info.Key), Nothing)
         Dim notCredit = name = "VID_KONTR_SELECT" AndAlso passed.ContainsKey("TYPE") AndAlso (Normal(passed("TYPE")) = "3" OrElse Normal(passed("TYPE")) = "4")
@@ -1417,7 +1475,16 @@ Public Class SqlStore
             passed.Remove("VID_KONTR")
         End If
         Dim last = name.EndsWith("_LAST_NPP")
+        Dim partner As Object = Nothing, ofUk As Object = Nothing
+        If name = "IN_PART_SELECT_BY_PS" AndAlso passed.ContainsKey("PS_ID") Then
+            Dim ps As Table = Nothing
+            ofUk = passed("PS_ID")
+            Dim uk = If(tables.TryGetValue("PS", ps), ps.Rows.FirstOrDefault(Function(x) Normal(Cell(x, "PS_ID")) = Normal(ofUk)), Nothing)
+            partner = If(uk Is Nothing, DBNull.Value, Value(uk, "PARTNER_ID"))
+            If TypeOf partner Is DBNull Then partner = Nothing Else passed.Remove("PS_ID")
+        End If
         Return Function(r) (keyValue Is Nothing OrElse Normal(Cell(r, info.Key)) = Normal(keyValue)) AndAlso
+                           (partner Is Nothing OrElse Normal(Cell(r, "PARTNER_ID")) = Normal(partner) OrElse Normal(Cell(r, "PS_ID")) = Normal(ofUk)) AndAlso
                            (Not notCredit OrElse Normal(Cell(r, "TYPE")) <> "2") AndAlso
                            (Not credit.HasValue OrElse IsCredit(Value(r, "VID_KONTR")) = credit.Value) AndAlso
                            (Not last OrElse CInt(Computed("PR_LAST", r)) = 1)

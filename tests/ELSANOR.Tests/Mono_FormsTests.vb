@@ -42,15 +42,16 @@ Public Class Mono_FormsTests
         End Try
     End Sub
 
-    ' Insert (add) and «=» (edit) open the officer's card, Delete asks before deleting; Ctrl+O shows the contract's
-    ' report. (Ctrl+P takes the same path to the printer, whose outcome depends on the machine's printers.)
+    ' Insert (add) and «=» (edit) open the officer's card, Delete asks before deleting; on a UK with «Подписи в ВБК:
+    ' Подтверждать», Ctrl+O (view) and Ctrl+P (print) of its VBK first ask for the signatory (the print job itself
+    ' depends on the machine's printers).
     <Fact>
     Public Sub ShortcutKeys_RunTheToolbarActions()
         Dim officer = Insert(db.ConnectionString(), "UPOLNOMB_INSERT", "@UPOLNOMB_ID", "@FIO", "Клавиши Тест", "@DOL", "Кассир")
         Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Клавиши»", "@NAMER_FOR_LIST", "ООО «Клавиши»", "@TYPE", "U")
-        Dim contract = Insert(db.ConnectionString(), "DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", client, "@DOG_NPP", 1, "@LAST_DOG_NPP", 1, "@IS_CONTRACT", 1,
-                              "@VID_KONTR", "1", "@N_KONTR", "К-F", "@D_KONTR", New Date(2024, 1, 10), "@KVALK", "840", "@SUMK", 1000D)
-        Dim cards As New List(Of String)
+        Dim uk = Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", "24020009/1481/0000/1/1", "@D_PS", New Date(2024, 2, 1),
+                        "@PRIZ_138", "2", "@IS_CONTRACT", 1, "@KVALK", "840")
+        Dim cards As New List(Of String), signatories = 0
         Dim main = MainWindow()
         Try
             ShowMain(main)
@@ -69,15 +70,19 @@ Public Class Mono_FormsTests
             Run(main, "mnuResidents_Click")
             FrmMDI_RESIDENTS.RefreshResidents(RowSelect.Down, client)
             MDI.SelectDocument(MDI.MDIForm.Residents)
-            Run(main, "mnuDogovor_Click")
-            Dim contracts = DirectCast(main.GetMDIForm(MDI.MDIForm.Dogovor), FrmMDI_DOGOVOR)
-            contracts.Table.SetCurrentRow(New PrimaryKey From {{"DOG_ID", contract}})
-            MDI.SelectDocument(MDI.MDIForm.Dogovor)
-            Using answers As New ModalAnswers()
+            Run(main, "mnuUK_Click")
+            Dim register = DirectCast(main.GetMDIForm(MDI.MDIForm.UK), FrmMDI_UK)
+            register.Table.SetCurrentRow(New PrimaryKey From {{"PS_ID", uk}})
+            MDI.SelectDocument(MDI.MDIForm.UK)
+            Using answers = New ModalAnswers().Answer(Of FrmPodpisVBK)(Sub(f) signatories += 1)
+                Run(main, "MnuPrintSignVBKConfirm_Click")
                 Press(main, Keys.Control Or Keys.O)
-                Assert.Contains(Application.OpenForms.OfType(Of FrmReportViewer), Function(f) f.Text = "Основная информация по Контракту")
+                Record.Exception(Sub() Press(main, Keys.Control Or Keys.P))
             End Using
+            Assert.Equal(3, signatories)
+            Assert.Contains(Application.OpenForms.OfType(Of FrmReportViewer), Function(f) f.Text.StartsWith("Просмотр Ведомости Банковского Контроля"))
         Finally
+            Run(main, "MnuPrintSignVBKNo_Click")
             For Each f In Application.OpenForms.OfType(Of FrmReportViewer).ToList()
                 f.Dispose()
             Next
@@ -103,6 +108,90 @@ Public Class Mono_FormsTests
         End Try
         Assert.True(spdShown)
         Assert.True(logoShown)
+    End Sub
+
+    ' 13.3 4512-У ЭСВТ and 14.17 172-У journals of archive files: a selection that finds no archive («не принят») says so in
+    ' an empty list, with no error; 172-У details of an archive with no messages open empty, with no error.
+    <Fact>
+    Public Sub EmptyJournals_OpenWithoutError()
+        ReadBCCASSET()
+        Dim archive = Insert(db.ConnectionString(), "U172_ES_INSERT", "@FILE_ID", "@ARJFILENAME", "UFTS_" & Guid.NewGuid().ToString("N").Substring(0, 6) & ".arj",
+                             "@NUM_F", 9, "@DATE_F", #3/9/2024#, "@DATE_O", #3/9/2024#, "@PR_KVITOK", "0")
+        Dim listed As New List(Of Integer), texts As List(Of String)
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers().
+                Answer(Of Frm4512U_ESVT_JOURNAL)(
+                    Sub(f)
+                        f.cmbPR_KVITOK_USL.SelectedIndex = 3
+                        f.btnSelect.PerformClick()
+                        listed.Add(DirectCast(f.GridDoc.DataSource, DataSet).Tables(0).Rows.Count)
+                    End Sub).
+                Answer(Of Frm172U_ES_JOURNAL)(
+                    Sub(f)
+                        f.cmbPR_KVITOK_USL.SelectedIndex = 3
+                        f.btnSelect.PerformClick()
+                        listed.Add(DirectCast(f.GridDoc.DataSource, DataSet).Tables(0).Rows.Count)
+                        f.cmbPR_KVITOK_USL.SelectedIndex = 0
+                        f.btnSelect.PerformClick()
+                        Dim rows = DirectCast(f.GridDoc.DataSource, DataSet).Tables(0).Rows.Cast(Of DataRow).ToList()
+                        f.GridDoc.CurrentRowIndex = rows.FindIndex(Function(r) CInt(r("FILE_ID")) = archive)
+                        Run(f, "MnuEdit_Click")
+                    End Sub).
+                Answer(Of Frm172U_ES_JOURNAL_DETAILS)(Sub(f) listed.Add(DirectCast(f.GridDoc.DataSource, DataView).Count))
+                Run(main, "mnuESVT_Journal_Click")
+                Run(main, "mnu172U_ES_Journal_Click")
+                texts = answers.Texts
+            End Using
+        Finally
+            CloseMainWindow()
+        End Try
+        Assert.DoesNotContain(texts, Function(t) t.Contains("Ошибка"))
+        Assert.Equal({0, 0, 0}, listed.ToArray())
+    End Sub
+
+    ' 13.21 «Перенести в другой отчётный период», answered «Да», then «Нет» to going to that period: the violation leaves
+    ' the list behind the dialog at once (the dialog refreshes it).
+    <Fact>
+    Public Sub MovedViolation_LeavesTheList()
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Перенос»", "@NAMER_FOR_LIST", "ООО «Перенос»", "@TYPE", "U")
+        Dim moved As Integer, before As New List(Of Integer), after As New List(Of Integer)
+        Dim answers As ModalAnswers = Nothing
+        Dim main = MainWindow()
+        ' Started before the answers' own timer, so it ticks first: once the move is confirmed, later questions get «Нет».
+        Using confirmed As New Timer With {.Interval = 10}
+            AddHandler confirmed.Tick, Sub() If answers IsNot Nothing AndAlso answers.Texts.Any(Function(t) t.Contains("перенести нарушение")) Then answers.Yes = False
+            confirmed.Start()
+            answers = New ModalAnswers().
+                Answer(Of Frm4498U)(
+                    Sub(f)
+                        Dim year = Field(Of ComboBox)(f, "cmbYear").Text, month = (Field(Of ComboBox)(f, "cmbMonth").SelectedIndex + 1).ToString("00")
+                        moved = Insert(db.ConnectionString(), "VIOLATIONS_INSERT", "@VIOLATION_ID", "@YEAR", year, "@MONTH", month, "@DECADE", Field(Of ComboBox)(f, "cmbDecade").SelectedIndex + 1,
+                                       "@RESIDENT_ID", client, "@DATE_VIOLATION", New Date(2024, 3, 1), "@KOD_VAL", "840", "@SUM_VIOLATION", 700D,
+                                       "@N_ACCEPT_AKT", "181-И", "@N_PUNKT", "5.7", "@NAMER", "ООО «Перенос»", "@VIOLATION_NPP", 1)
+                        f.BtnRunFilter.PerformClick()
+                        Dim grid = Field(Of GridView)(f, "GridVIOL")
+                        before.AddRange(grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("VIOLATION_ID").Value)))
+                        grid.SetCurrentRow(New PrimaryKey From {{"RESIDENT_ID", client}, {"VIOLATION_ID", moved}, {"VIOLATION_NPP", 1}})
+                        Run(f, "DocumentsContextMenu_ItemClicked", f.DocumentsContextMenu, New ToolStripItemClickedEventArgs(Field(Of ToolStripItem)(f, "menuMoveToNextMonth")))
+                        after.AddRange(grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("VIOLATION_ID").Value)))
+                    End Sub).
+                Answer(Of FrmMoveViolations)(
+                    Sub(f)
+                        f.cmbMonth.SelectedIndex = (f.cmbMonth.SelectedIndex + 1) Mod 12
+                        f.BtnRun.PerformClick()
+                    End Sub)
+            answers.Yes = True
+            Try
+                Run(main, "mnu4498_Make_ES_EVBK_ESPD_Click")
+            Finally
+                CloseMainWindow()
+                answers.Dispose()
+            End Try
+            Assert.Contains(answers.Texts, Function(t) t.Contains("Вы хотите перейти в этот отчётный период?"))
+        End Using
+        Assert.Contains(moved, before)
+        Assert.DoesNotContain(moved, after)
     End Sub
 
 End Class
