@@ -430,6 +430,7 @@ Public Class Jobs11_CalcReportsTests
         Directory.CreateDirectory(folder)
         ' What the period calculation leaves: one currency of section I and its operation code. Kept as seeded result rows:
         ' the 0409664 figures are the real database's calculation (verification.md section 4), which the stand-in does not make.
+        ' The currency's name stays in the row: the stand-in joins NAMEV from VALW by KVALK or KODV only, not by KVAL.
         Rows(db.ConnectionString(), "F664_4_PERIOD_R1_INSERT", "@D_BEG", #3/1/2025#, "@D_END", #3/31/2025#, "@KVAL", "840", "@NAMEV", "Доллар США",
              "@REST_BEGIN", 100D, "@REST_END", 150D, "@TOTAL_SUM_OUT", 20D, "@TOTAL_SUM_IN", 70D)
         Rows(db.ConnectionString(), "F664_4_PERIOD_R1_KODOP_INSERT", "@D_BEG", #3/1/2025#, "@D_END", #3/31/2025#, "@KVAL", "840", "@KODOP", "11100",
