@@ -42,7 +42,8 @@ Public Class Jobs01_04MoreTests
                 Run(main, "mnuFind_Click")
                 Dim search = FFrmSearch
                 search.tabGlobalSearch.SelectedTab = search.tabResident
-                ' With no criterion the search is refused.
+                ' With no criterion (all groups) the search is refused.
+                If search.cmbGroups.Items.Count > 0 Then search.cmbGroups.SelectedIndex = 0
                 search.btnFindResident.PerformClick()
                 Assert.Contains(answers.Texts, Function(t) t.Contains("Задайте критерии отбора для поиска информации."))
                 search.tbINN.Text = inn
