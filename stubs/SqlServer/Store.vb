@@ -395,6 +395,10 @@ Public Class SqlStore
             If kv.Key.Equals("D_END", StringComparison.OrdinalIgnoreCase) AndAlso passed.ContainsKey("D_BEG") Then Continue For
             ' An id of 0 is the report filters' «все» (keys start at 1): it matches all.
             If kv.Key.EndsWith("_ID", StringComparison.OrdinalIgnoreCase) AndAlso Normal(kv.Value) = "0" Then Continue For
+            ' A contract of -1 asks for the rows under no contract (FrmRaspOplata, a client without contracts).
+            If kv.Key.Equals("DOG_ID", StringComparison.OrdinalIgnoreCase) AndAlso Normal(kv.Value) = "-1" Then
+                If TypeOf Cell(r, kv.Key) Is DBNull OrElse Normal(Cell(r, kv.Key)) = "0" Then Continue For Else Return False
+            End If
             ' A list of codes as the selection forms pass it, "*A*# *B*": the row's value is one of them.
             Dim text = TdsType.ToText(kv.Value).Trim()
             If text.Length > 1 AndAlso text.StartsWith("*") AndAlso text.EndsWith("*") Then
