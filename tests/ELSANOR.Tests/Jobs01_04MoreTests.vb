@@ -230,10 +230,10 @@ Public Class Jobs01_04MoreTests
         Try
             Dim id = Client("ООО «Авторизация»")
             ClientsOn(main, id)
-            opl = Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", id, "@NPP", 1, "@D_REFER", New Date(2024, 3, 1),
-                         "@DIRECTION", "1", "@KODOP", "10100", "@VALP", "840", "@SUMP", 100D, "@VALK", "840", "@SUMK", 100D)
             Run(main, "mnuOplata_Click")
             Dim register = DirectCast(main.GetMDIForm(MDI.MDIForm.Oplata), FrmMDI_OPLATA)
+            DocumentJobs.EnterPayment(register, "100", dRefer:="01.03.2024")
+            opl = CInt(Rows(db.ConnectionString(), "OPLATA_SELECT_181", "@RESIDENT_ID", id).Rows.Cast(Of DataRow).Single()("OPL_ID"))
             register.Table.SetCurrentRow(New PrimaryKey From {{"OPL_ID", opl}})
             MDI.SelectDocument(MDI.MDIForm.Oplata)
             Using answers As New ModalAnswers()

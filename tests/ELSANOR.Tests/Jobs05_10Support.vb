@@ -167,7 +167,13 @@ Public Class DocumentJobs
     ''' </summary>
     Public Function AddPayment(sum As String, Optional direction As String = "1", Optional kodop As String = "10100", Optional valp As String = "840",
                                Optional valk As String = "840", Optional sumk As String = Nothing, Optional dRefer As String = "04.03.2024", Optional nPS As String = Nothing) As Integer
-        Dim frm = Open(Of FrmMDI_OPLATA)(MDI.MDIForm.Oplata)
+        EnterPayment(Open(Of FrmMDI_OPLATA)(MDI.MDIForm.Oplata), sum, direction, kodop, valp, valk, sumk, dRefer, nPS)
+        Return Rows("OPLATA_SELECT_181", "@RESIDENT_ID", ResidentID).Rows.Cast(Of DataRow).Max(Function(r) CInt(r("OPL_ID")))
+    End Function
+
+    ''' <summary>The payment's fields typed in the card the open payment list's «Добавить» opens, and «Добавить» pressed.</summary>
+    Public Shared Sub EnterPayment(frm As FrmMDI_OPLATA, sum As String, Optional direction As String = "1", Optional kodop As String = "10100", Optional valp As String = "840",
+                                   Optional valk As String = "840", Optional sumk As String = Nothing, Optional dRefer As String = "04.03.2024", Optional nPS As String = Nothing)
         Dim find = Function(f As Form, name As String) f.Controls.Find(name, True).Single()
         Dim pick = Sub(f As Form, name As String, text As String)
                        Dim c = DirectCast(find(f, name), ComboBox)
@@ -191,8 +197,7 @@ Public Class DocumentJobs
             frm.Add()
             Assert.True(answers.Texts.Any(Function(t) t.Contains("Платёж добавлен в базу данных.")), String.Join(" | ", answers.Texts))
         End Using
-        Return Rows("OPLATA_SELECT_181", "@RESIDENT_ID", ResidentID).Rows.Cast(Of DataRow).Max(Function(r) CInt(r("OPL_ID")))
-    End Function
+    End Sub
 
     ''' <summary>The rows a procedure answers, read as the program reads them.</summary>
     Public Function Rows(procedure As String, ParamArray values As Object()) As DataTable
