@@ -95,8 +95,10 @@ Public Class Jobs06_16_RestTests
         Using jobs As New DocumentJobs(db)
             Dim a = Jobs06_UkMoreTests.Registered(jobs, "24030001/1481/0000/1/1")
             Dim other = Jobs06_UkMoreTests.Registered(jobs, "24030002/1481/0000/1/1")
-            Dim request = jobs.Insert("U172_INFO_INSERT", "@NPP", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a, "@INFO_DATE", New Date(2024, 3, 1), "@INFO_RESULT", 1)
-            Dim kept = jobs.Insert("U172_INFO_INSERT", "@NPP", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", other, "@INFO_DATE", New Date(2024, 3, 1), "@INFO_RESULT", 1)
+            Jobs06_UkMoreTests.RequestFormed(jobs, a)
+            Jobs06_UkMoreTests.RequestFormed(jobs, other)
+            Dim request = CInt(jobs.Rows("U172_INFO_SELECT", "@PS_ID", a).Rows.Cast(Of DataRow).Single()("NPP"))
+            Dim kept = CInt(jobs.Rows("U172_INFO_SELECT", "@PS_ID", other).Rows.Cast(Of DataRow).Single()("NPP"))
             Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
             frm.Table.CurrentCell = frm.Table.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PS_ID").Value) = a).Cells("PS_ID")
             Dim left = -1

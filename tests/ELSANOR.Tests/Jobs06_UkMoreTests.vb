@@ -297,19 +297,25 @@ Public Class Jobs06_UkMoreTests
         End Using
     End Sub
 
+    ''' <summary>A 172-У request of the UK formed in its card («Сформировать» on the tab «172-У»), after a payment for gas entered under it.</summary>
+    Friend Shared Sub RequestFormed(jobs As DocumentJobs, ps As Integer)
+        jobs.AddPayment("100", kodop:="11100", dRefer:="01.03.2024", nPS:=CStr(jobs.Rows("UK_SELECT", "@PS_ID", ps).Rows(0)("N_PS")))
+        ReadBCCASSET()
+        Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+        frm.Table.CurrentCell = frm.Table.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PS_ID").Value) = ps).Cells("PS_ID")
+        jobs.Driving(Of FrmUK_Contract)(Sub() frm.Edit(),
+            Sub(card) OnCard(card, Sub()
+                                       Pick(card, "cmbU172InfoResult", "требования соблюдены")
+                                       DocumentJobs.Handler(card, "btnU172CreateRequest_Click", card, EventArgs.Empty)
+                                   End Sub), DialogResult.Yes)
+    End Sub
+
     <Fact>
     Public Sub GasPaymentRequest172U_IsFormedWithItsMessages() ' 6.7 (the UK's counterparty, transfer row and payment as the VBK reads them)
         Using jobs As New DocumentJobs(db)
             Dim a = Registered(jobs, "24020001/1481/0000/1/1")
-            jobs.AddPayment("100", kodop:="11100", dRefer:="01.03.2024", nPS:=CStr(jobs.Rows("UK_SELECT", "@PS_ID", a).Rows(0)("N_PS")))
-            ReadBCCASSET()
-            Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
 
-            jobs.Driving(Of FrmUK_Contract)(Sub() frm.Edit(),
-                Sub(card) OnCard(card, Sub()
-                                           Pick(card, "cmbU172InfoResult", "требования соблюдены")
-                                           DocumentJobs.Handler(card, "btnU172CreateRequest_Click", card, EventArgs.Empty)
-                                       End Sub), DialogResult.Yes)
+            RequestFormed(jobs, a)
 
             Assert.StartsWith("Запрос на предоставление сведений сформирован.", jobs.Messages.Last())
             Dim request = jobs.Rows("U172_INFO_SELECT", "@PS_ID", a).Rows.Cast(Of DataRow).Single()
