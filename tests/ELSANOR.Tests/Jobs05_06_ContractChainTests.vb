@@ -101,7 +101,7 @@ Public Class Jobs05_06_ContractChainTests
             Assert.Equal("Информация о постановке на учёт контракта добавлена в базу данных.", jobs.Messages.Last())
             Assert.DoesNotContain(jobs.Messages, Function(m) m.Contains("повышенным уровнем риска"))
             uk = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
-            Assert.Equal({"К-100"}, Cells(uk.Table, "N_KONTR"))
+            Assert.Equal({"К-100 Lieferant GmbH ГЕРМАНИЯ"}, {Cells(uk.Table, "N_KONTR")(0) & " " & Cells(uk.Table, "IN_PART_NAMEP")(0) & " " & Cells(uk.Table, "IN_PART_KODS_NAME")(0)})
             DocumentJobs.Handler(uk, "DocumentsContextMenu_Opening", uk.DocumentsContextMenu, New ComponentModel.CancelEventArgs())
             Dim contractShown As String = Nothing
             jobs.Driving(Of FrmUK_Contract)(Sub() uk.Edit(),
