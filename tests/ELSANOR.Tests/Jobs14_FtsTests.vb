@@ -97,15 +97,15 @@ Public Class Jobs14_FtsTests
                     For Each r As DataGridViewRow In f.GridDoc.Rows
                         listed.Add(CStr(r.Cells("FileName").Value))
                     Next
-                    ' An error receipt for an archive can be asked for once the archive is named.
-                    Assert.False(f.btnMakeErrKvitARJ.Enabled)
+                    ' No error receipt for an archive can be asked for: the program knows no reason to give in it.
                     f.tbARJName.Text = Path.Combine(esDir, "ESDT_1000_0000_000001.ARJ")
-                    Assert.True(f.btnMakeErrKvitARJ.Enabled)
+                    Assert.False(f.btnMakeErrKvitARJ.Enabled)
                     ' The receipts folder is chosen anew (the folder dialog opens at the saved one).
                     Common.gPathToFTS_1459PP_KVIT = chosenDir
                     f.BtnFolderBrowserKVIT.PerformClick()
                     Assert.Equal(chosenDir, f.tbPathToKVIT.Text)
                     f.GridDoc.ChooseAllRows(True)
+                    f.cmbFIO.Text = "Петрова"
                     f.btnSaveES.PerformClick()
                 End Sub)
                 answers.Yes = True
@@ -123,6 +123,8 @@ Public Class Jobs14_FtsTests
         Dim ourRow = details.Single(Function(r) r("NFILE_ESDT").ToString() = ours)
         Dim foreignRow = details.Single(Function(r) r("NFILE_ESDT").ToString() = foreign)
         Assert.Equal(nPc, CStr(ourRow("N_PC")))
+        ' Our ES is recorded as accepted, the other's as not.
+        Assert.Equal({"0", "1"}, {CStr(ourRow("REZ_ESDT")), CStr(foreignRow("REZ_ESDT"))})
         ' The DT of the right bank's ES is stored; the other's errors are kept instead.
         Assert.Equal(New String() {}, Rows(db.ConnectionString(), "GTD_ES_ERROR_SELECT", "@GTD_ARJ_FTS_DETAILS_ID", ourRow("GTD_ARJ_FTS_DETAILS_ID")).Rows.Cast(Of DataRow).Select(Function(r) r("KOD").ToString()).ToArray())
         Dim dt = Rows(db.ConnectionString(), "GTD_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("GTD_ARJ_FTS_DETAILS_ID").ToString() = CStr(ourRow("GTD_ARJ_FTS_DETAILS_ID")))
@@ -133,10 +135,12 @@ Public Class Jobs14_FtsTests
         ' Each ES has its receipt in the receipts folder, stored with it; the error is named in the other's receipt.
         For Each row In {ourRow, foreignRow}
             Dim kvit = Path.Combine(chosenDir, CStr(Rows(db.ConnectionString(), "GTD_ARJ_FTS_DETAILS_SELECT", "@NFILE_ESDT", row("NFILE_ESDT")).Rows(0)("KVIT_FILENAME")))
-            Dim body = File.ReadAllText(kvit, Text.Encoding.Default)
+            Dim body = Text.Encoding.GetEncoding(1251).GetString(File.ReadAllBytes(kvit))
             Assert.Contains("<NFILE_ESDT>" & CStr(row("NFILE_ESDT")) & "</NFILE_ESDT>", body)
+            Assert.Contains("<OPER>Петрова</OPER>", body)
             Assert.Equal(row Is foreignRow, body.Contains("<KOD_ERR_ESDT>017</KOD_ERR_ESDT>"))
             Assert.Equal(row Is ourRow, Not body.Contains("<ERRORS_ESDT"))
+            Assert.Contains(If(row Is ourRow, "<REZ_ESDT>0</REZ_ESDT>", "<REZ_ESDT>1</REZ_ESDT>"), body)
         Next
         Dim protocol = File.ReadAllText(Directory.GetFiles(protocols).Single(), Text.Encoding.Default)
         Assert.Contains(esDir, protocol)
@@ -168,11 +172,10 @@ Public Class Jobs14_FtsTests
                     For Each r As DataGridViewRow In f.GridDoc.Rows
                         listed.Add(CStr(r.Cells("FileName").Value))
                     Next
-                    ' An error receipt for an archive can be asked for once the archive is named.
-                    Assert.False(f.btnMakeErrKvitARJ.Enabled)
                     f.tbARJName.Text = Path.Combine(esDir, "ESDT_1000_0000_000001.ARJ")
-                    Assert.True(f.btnMakeErrKvitARJ.Enabled)
+                    Assert.False(f.btnMakeErrKvitARJ.Enabled)
                     f.GridDoc.ChooseAllRows(True)
+                    f.cmbFIO.Text = "Петрова"
                     f.btnSaveES.PerformClick()
                 End Sub)
                 Run(main, "MnuSTAT_ES_Click")
@@ -188,6 +191,7 @@ Public Class Jobs14_FtsTests
         Dim details = Rows(db.ConnectionString(), "STAT_ARJ_FTS_DETAILS_SELECT").Rows.Cast(Of DataRow)
         Dim ourRow = details.Single(Function(r) r("NFILE_ESSF").ToString() = ours)
         Dim foreignRow = details.Single(Function(r) r("NFILE_ESSF").ToString() = foreign)
+        Assert.Equal({"0", "1"}, {CStr(ourRow("REZ_ESSF")), CStr(foreignRow("REZ_ESSF"))})
         Assert.Equal(New String() {}, Rows(db.ConnectionString(), "STAT_ES_ERROR_SELECT", "@STAT_ARJ_FTS_DETAILS_ID", ourRow("STAT_ARJ_FTS_DETAILS_ID")).Rows.Cast(Of DataRow).Select(Function(r) r("KOD").ToString()).ToArray())
         Assert.Equal({"16"}, Rows(db.ConnectionString(), "STAT_ES_ERROR_SELECT", "@STAT_ARJ_FTS_DETAILS_ID", foreignRow("STAT_ARJ_FTS_DETAILS_ID")).Rows.Cast(Of DataRow).Select(Function(r) r("KOD").ToString()).ToArray())
         ' The statistical form of the right bank's ES is stored.
@@ -195,10 +199,12 @@ Public Class Jobs14_FtsTests
 
         For Each row In {ourRow, foreignRow}
             Dim kvit = Path.Combine(kvitDir, CStr(Rows(db.ConnectionString(), "STAT_ARJ_FTS_DETAILS_SELECT", "@NFILE_ESSF", row("NFILE_ESSF")).Rows(0)("KVIT_FILENAME")))
-            Dim body = File.ReadAllText(kvit, Text.Encoding.Default)
+            Dim body = Text.Encoding.GetEncoding(1251).GetString(File.ReadAllBytes(kvit))
             Assert.Contains("<NFILE_ESSF>" & CStr(row("NFILE_ESSF")) & "</NFILE_ESSF>", body)
+            Assert.Contains("<OPER>Петрова</OPER>", body)
             Assert.Equal(row Is foreignRow, body.Contains("<KOD_ERR_ESSF>016</KOD_ERR_ESSF>"))
             Assert.Equal(row Is ourRow, Not body.Contains("<ERRORS_ESSF"))
+            Assert.Contains(If(row Is ourRow, "<REZ_ESSF>0</REZ_ESSF>", "<REZ_ESSF>1</REZ_ESSF>"), body)
         Next
         Dim protocol = File.ReadAllText(Directory.GetFiles(protocols).Single(), Text.Encoding.Default)
         Assert.Contains(esDir, protocol)
@@ -402,16 +408,18 @@ Public Class Jobs14_FtsTests
     End Sub
 
     ' 14.14 211-П: Приём справок / квитанций из ФНС России: a certificate of the FNS about an account abroad is read
-    ' into its query, and the file is moved into the dated subfolder.
+    ' into the query made for it, and the file is moved into the dated subfolder.
     <Fact>
     Public Sub FnsCertificates_AreTakenIntoTheirQueries()
         ReadBCCASSET()
         Dim replies = NewFolder("fns_")
-        Dim esId = Insert(db.ConnectionString(), "PR211_INSERT", "@ES_ID", "@ES_YEAR", "2024", "@ES_D_CREATE", #2/1/2024#, "@N_SCHET", "DE89370400440532013000")
-        Dim name = "ZAS1" & Common.gBankBIK.Substring(2, 7) & "_996520240201_" & esId.ToString("000000") & ".txt"
-        Dim reply = String.Join(vbCrLf, "ИдФайл:F1", "ТелОтпр:100", "ДолжнОтпр:Инспектор", "ФамОтпр:Петрова", "НомЗапр:2024_" & esId,
-                                "ДатаЗапр:01.02.2024", "ИННКО:" & BCCAS.Current.Bank.INN, "КППКО:" & BCCAS.Current.Bank.KPP, "РегНомКО:1000", "НомФ:0",
-                                "НомСпр:15", "ДатаСпр:05.02.2024", "КодНалич:1", "===") & vbCrLf
+        Dim made = FnsQuery(NewFolder("zap211_"), "DE" & Guid.NewGuid().ToString("N").Substring(0, 6) & "0532013000")
+        Dim esId = CInt(made("ES_ID"))
+        Dim asked = CDate(made("ES_D_CREATE"))
+        Dim name = "ZAS1" & Common.gBankBIK.Substring(2, 7) & "_9965" & asked.ToString("yyyyMMdd") & "_" & esId.ToString("000000") & ".txt"
+        Dim reply = String.Join(vbCrLf, "ИдФайл:F1", "ТелОтпр:100", "ДолжнОтпр:Инспектор", "ФамОтпр:Петрова", "НомЗапр:" & made("ES_YEAR").ToString() & "_" & esId,
+                                "ДатаЗапр:" & asked.ToString("dd.MM.yyyy"), "ИННКО:" & BCCAS.Current.Bank.INN, "КППКО:" & BCCAS.Current.Bank.KPP, "РегНомКО:1000", "НомФ:0",
+                                "НомСпр:15", "ДатаСпр:" & asked.ToString("dd.MM.yyyy"), "КодНалич:1", "===") & vbCrLf
         File.WriteAllText(Path.Combine(replies, name), reply, Text.Encoding.GetEncoding(866))
         Dim main = MainWindow()
         Dim kept = Common.gPathFromFNS211PR
@@ -709,16 +717,14 @@ Public Class Jobs14_FtsTests
         Assert.Equal(before, Rows(db.ConnectionString(), "U172_ES_SELECT").Rows.Count)
     End Sub
 
-    ' 14.11 211-П: Формирование электронных сообщений: a query to the FNS about the client's account abroad is written
-    ' into the folder and registered.
-    <Fact>
-    Public Sub FnsQueries_AreWrittenAndRegistered()
-        ReadBCCASSET()
-        Dim zapDir = NewFolder("zap211_")
-        Dim tag = Guid.NewGuid().ToString("N").Substring(0, 6)
-        Dim client = "ООО «Счёт " & tag & "»"
+    ''' <summary>
+    ''' A query to the FNS about the client's account abroad, built in 211-П «Формирование электронных сообщений» into the
+    ''' folder given: the client and its account as their cards save them, the account chosen and the query made. Its
+    ''' PR211 row.
+    ''' </summary>
+    Private Function FnsQuery(zapDir As String, account As String, Optional texts As List(Of String) = Nothing) As DataRow
+        Dim client = "ООО «Счёт " & account.Substring(2, 6) & "»"
         Dim resident = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", client, "@NAMER_FOR_LIST", client)
-        Dim account = "DE" & tag & "0440532013000"
         Dim schet = Insert(db.ConnectionString(), "ZARUBEZH_SCHET_INSERT", "@SCHET_ID", "@RESIDENT_ID", resident, "@NAMER", client, "@INN", "7701234567",
                            "@OGRN", "1027700000000", "@N_SCHET", account, "@KODS", "276", "@NAMEB", "Deutsche Bank AG", "@SWIFT", "DEUTDEFFXXX",
                            "@D_OPEN", #1/15/2024#, "@IS_ES", 2)
@@ -737,13 +743,25 @@ Public Class Jobs14_FtsTests
                     f.btnMakeZapros.PerformClick()
                 End Sub)
                 Run(main, "mnu211Pr_ES_Click")
-                Assert.Contains(answers.Texts, Function(t) t.Contains("Сформированы электронные сообщения"))
+                If texts IsNot Nothing Then texts.AddRange(answers.Texts)
             End Using
         Finally
             CloseMainWindow()
             Common.gPathToFNS211PR = kept
         End Try
-        Dim query = Rows(db.ConnectionString(), "PR211_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("SCHET_ID").ToString() = CStr(schet))
+        Return Rows(db.ConnectionString(), "PR211_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("SCHET_ID").ToString() = CStr(schet))
+    End Function
+
+    ' 14.11 211-П: Формирование электронных сообщений: a query to the FNS about the client's account abroad is written
+    ' into the folder and registered.
+    <Fact>
+    Public Sub FnsQueries_AreWrittenAndRegistered()
+        ReadBCCASSET()
+        Dim zapDir = NewFolder("zap211_")
+        Dim account = "DE" & Guid.NewGuid().ToString("N").Substring(0, 6) & "0440532013000"
+        Dim texts As New List(Of String)
+        Dim query = FnsQuery(zapDir, account, texts)
+        Assert.Contains(texts, Function(t) t.Contains("Сформированы электронные сообщения"))
         Dim written = File.ReadAllText(Path.Combine(zapDir, query("ES_FILENAME").ToString() & ".txt"), Text.Encoding.GetEncoding(866))
         Assert.Contains("ТипИнф:ЗАПРОСБАНКА" & vbCrLf, written)
         Assert.Contains("НомЗапр:" & query("ES_YEAR").ToString() & "_" & query("ES_ID").ToString() & vbCrLf, written)
