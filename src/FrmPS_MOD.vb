@@ -38,6 +38,9 @@ Public Class FrmPS_MOD
 
         '+ P_PS_MOD[20240104]
         Load_Grid(_resident_id, _ps_id)
+        ' An empty list is not tabbed into, so the window opens on its buttons (Mono's DataGrid fails to take
+        ' the focus with no rows).
+        Grid.TabStop = PS_MODCount > 0
         ' Edit and Delete need an existing row, so they are off when the list is empty.
         Select Case PS_MODCount
             Case Is > 0

@@ -10,9 +10,11 @@ Public Class Faults_Tests
         Me.db = db
     End Sub
 
+    ''' <summary>A client as its card (FrmRESIDENT) saves it; the name the lists show is the database's.</summary>
     Private Function NewClient(prefix As String) As Tuple(Of Integer, String)
         Dim name = "ООО «" & prefix & " " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
-        Return Tuple.Create(Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@TYPE", "U"), name)
+        Return Tuple.Create(Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@TELEX", "", "@TYPE", "U", "@PR_REZ", "R", "@NAMER", name,
+                                   "@NAMER_S", "", "@INN", "", "@KSTR", "643", "@UID", BCCAS.Current.User.UID), name)
     End Function
 
     ''' <summary>Makes the client current as the main window's «Клиент Банка» combo does; it must not be the list's first.</summary>
@@ -101,8 +103,9 @@ Public Class Faults_Tests
     <Fact>
     Public Sub Informer_MessageWithoutStatusOffersToHideItAndGoesToExcel()
         Dim description = "Без статуса " & Guid.NewGuid().ToString("N").Substring(0, 6)
-        Rows(db.ConnectionString(), "VK_INFORMER_INSERT", "@INF_ID", 9000 + New Random().Next(999), "@MSG_TYPE", 2, "@MSG_TYPE_NAME", "Предупреждение",
-             "@DESCRIPTION", description, "@DOC_TYPE", "PS", "@DOC_TYPE_NAME", "УК", "@NAMER", "ООО «Информер»")
+        ' Seeded as the database's own analysis finds it (no window enters it), with no status set.
+        Rows(db.ConnectionString(), "VK_INFORMER_INSERT", "@INF_ID", 9000 + New Random().Next(999), "@RESIDENT_ID", NewClient("Информер").Item1, "@MSG_TYPE", 2,
+             "@DESCRIPTION", description, "@DOC_TYPE", "PS")
         Dim offered As String = Nothing
         Dim before = Directory.GetFiles(Path.GetTempPath(), "Книга*.xlsx").ToList()
         Dim main = MainWindow()

@@ -53,16 +53,15 @@ Public Class Jobs06_16_RestTests
             CloseMainWindow()
         End Try
     End Sub
-    ' 6.5 Re-registration of a 138-И passport: from its card «Переоформления паспорта сделки», «Добавить» opens the
-    ' 138-И form, which numbers the next re-registration and saves it with its basis (the other case, 0). The passport
-    ' has one re-registration already: Mono's DataGrid of the list fails to take the focus while empty.
+    ' 6.5 Re-registration of a 138-И passport: from its card «Переоформления паспорта сделки» (an empty list at first),
+    ' «Добавить» opens the 138-И form, which numbers the first re-registration and saves it with its basis (the other
+    ' case, 0).
     <Fact>
     Public Sub ReRegisterDealPassport138I_AddsTheNextReRegistrationWithItsBasis()
         Using jobs As New DocumentJobs(db)
             Dim a = Jobs06_UkMoreTests.Registered(jobs, "13030001/1481/0000/1/1", priz138:="1")
             Dim dog = jobs.AddContract("К-1")
             jobs.Rows("UK_UPDATE", "@PS_ID", a, "@DOG_ID", dog, "@DOG_NPP", 1, "@D_PS", New Date(2013, 3, 1))
-            jobs.Insert("PS_MOD_INSERT", "@MOD_ID", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a, "@N_PS_MOD", "1", "@D_PS_MOD", New Date(2014, 3, 1))
             Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
 
             jobs.Driving(Of FrmPS_Contract_138I)(Sub() frm.Edit(),
@@ -71,7 +70,7 @@ Public Class Jobs06_16_RestTests
                                                                   Sub(list)
                                                                       Jobs06_UkMoreTests.WhenOpen(Of FrmPS_MODD_138I)(
                                                                           Sub(detail)
-                                                                              Jobs06_UkMoreTests.Field(detail, "tbN_DOC_PEREOF").Text = "ДС-2"
+                                                                              Jobs06_UkMoreTests.Field(detail, "tbN_DOC_PEREOF").Text = "ДС-1"
                                                                               DocumentJobs.Handler(detail, "BtnAdd_Click", detail, EventArgs.Empty)
                                                                               detail.Close()
                                                                           End Sub)
@@ -82,8 +81,9 @@ Public Class Jobs06_16_RestTests
                                                           End Sub), DialogResult.Yes)
 
             Assert.Equal("Информация добавлена.", jobs.Messages.Last())
-            Dim added = jobs.Rows("PS_MOD_SELECT", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a).Rows.Cast(Of DataRow).Single(Function(r) CStr(r("N_PS_MOD")).Trim() = "2")
-            Assert.Equal("ДС-2", CStr(added("N_DOC_PEREOF")))
+            Dim added = jobs.Rows("PS_MOD_SELECT", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a).Rows.Cast(Of DataRow).Single()
+            Assert.Equal("1", CStr(added("N_PS_MOD")).Trim())
+            Assert.Equal("ДС-1", CStr(added("N_DOC_PEREOF")))
             Assert.Equal("0", CStr(added("PRIZ_PEREOF")).Trim())
             Assert.Equal(Common.gBaseDate.Date, CDate(added("D_PS_MOD")).Date)
         End Using
