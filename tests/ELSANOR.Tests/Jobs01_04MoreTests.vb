@@ -28,7 +28,8 @@ Public Class Jobs01_04MoreTests
         Run(main, "toolActions_ItemClicked", main.toolActions, New ToolStripItemClickedEventArgs(button))
     End Sub
 
-    ' 1.3 Файл → Поиск документов: a client found by its INN alone is opened in the clients' register.
+    ' 1.3 Файл → Поиск документов: a search without criteria is refused; a client found by its INN alone is opened in
+    ' the clients' register.
     <Fact>
     Public Sub GlobalSearch_FindsAClientByInnAndOpensIt()
         Dim inn = "78" & New Random().Next(10000000, 99999999)
@@ -41,6 +42,10 @@ Public Class Jobs01_04MoreTests
                 Run(main, "mnuFind_Click")
                 Dim search = FFrmSearch
                 search.tabGlobalSearch.SelectedTab = search.tabResident
+                ' With no criterion (all groups) the search is refused.
+                If search.cmbGroups.Items.Count > 0 Then search.cmbGroups.SelectedIndex = 0
+                search.btnFindResident.PerformClick()
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Задайте критерии отбора для поиска информации."))
                 search.tbINN.Text = inn
                 search.btnFindResident.PerformClick()
                 Assert.Equal({found}, search.GridResidents.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("RESIDENT_ID").Value)).ToArray())
@@ -230,10 +235,10 @@ Public Class Jobs01_04MoreTests
         Try
             Dim id = Client("ООО «Авторизация»")
             ClientsOn(main, id)
-            opl = Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", id, "@NPP", 1, "@D_REFER", New Date(2024, 3, 1),
-                         "@DIRECTION", "1", "@KODOP", "10100", "@VALP", "840", "@SUMP", 100D, "@VALK", "840", "@SUMK", 100D)
             Run(main, "mnuOplata_Click")
             Dim register = DirectCast(main.GetMDIForm(MDI.MDIForm.Oplata), FrmMDI_OPLATA)
+            DocumentJobs.EnterPayment(register, "100", dRefer:="01.03.2024")
+            opl = CInt(Rows(db.ConnectionString(), "OPLATA_SELECT_181", "@RESIDENT_ID", id).Rows.Cast(Of DataRow).Single()("OPL_ID"))
             register.Table.SetCurrentRow(New PrimaryKey From {{"OPL_ID", opl}})
             MDI.SelectDocument(MDI.MDIForm.Oplata)
             Using answers As New ModalAnswers()

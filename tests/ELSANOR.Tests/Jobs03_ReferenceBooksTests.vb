@@ -88,6 +88,7 @@ Public Class Jobs03_ReferenceBooksTests
         End Try
         Dim saved = Named("RESIDENTS_GROUP_SELECT_181", "GROUP_NAME", "Экспортёры")
         Assert.Single(saved)
+        Assert.Equal(0, CInt(saved(0)("RESIDENTS_COUNT")))
     End Sub
 
     ' 3.6 Клиенты Банка → Уполномоченные лица: a signatory of the current client.
@@ -122,6 +123,7 @@ Public Class Jobs03_ReferenceBooksTests
                 Sub(f)
                     f.tbN_SCHET.Text = "40702840500000000077"
                     f.cmbKODV.SelectedIndex = f.cmbKODV.FindStringExact("840")
+                    f.cmbTYPES_SCHETS.SelectedIndex = 1
                     f.btnSave.PerformClick()
                 End Sub)
         Finally
@@ -130,6 +132,7 @@ Public Class Jobs03_ReferenceBooksTests
         Dim saved = Named("SCHET_SELECT", "N_SCHET", "40702840500000000077", "@RESIDENT_ID", client)
         Assert.Single(saved)
         Assert.Equal("840", saved(0)("KODV").ToString())
+        Assert.Equal("Текущий валютный Доллар США", saved(0)("NAME_TYPE").ToString() & " " & saved(0)("NAMEV").ToString())
     End Sub
 
     ' 3.7 An account number must have 20 characters.
@@ -189,6 +192,7 @@ Public Class Jobs03_ReferenceBooksTests
                 Sub(f)
                     f.TxtName.Text = "Global Trading GmbH"
                     f.CmbCountry.SelectedIndex = f.CmbCountry.FindStringExact("276")
+                    f.cmbTYPE.SelectedIndex = f.cmbTYPE.FindStringExact("Юридическое лицо")
                     f.BtnAdd.PerformClick()
                 End Sub)
         Finally
@@ -197,6 +201,7 @@ Public Class Jobs03_ReferenceBooksTests
         Dim saved = Named("IN_PART_SELECT", "NAMEP", "Global Trading GmbH", "@RESIDENT_ID", client)
         Assert.Single(saved)
         Assert.Equal("276", saved(0)("KODS").ToString())
+        Assert.Equal("Юридическое лицо ГЕРМАНИЯ", saved(0)("NAME_TYPE").ToString() & " " & saved(0)("NAMES").ToString())
     End Sub
 
     ' 3.10 Клиенты Банка → Банки Контрагентов: a bank of the current counterparty, found by its SWIFT code.

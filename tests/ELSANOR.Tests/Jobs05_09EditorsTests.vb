@@ -136,15 +136,18 @@ Public Class Jobs05_09EditorsTests
     <Fact>
     Public Sub PaymentThroughAnotherBank_AddedInTheContractCard_IsListedThere() ' 5.6
         Using jobs As New DocumentJobs(db)
-            OperationCodes(jobs)
             Dim a = Contract(jobs, Partner(jobs))
             Dim frm = jobs.Open(Of FrmMDI_DOGOVOR)(MDI.MDIForm.Dogovor)
-            Dim listed = -1
+            Dim listed = -1, left = -1, row As DataRow = Nothing
             Using answers = New ModalAnswers() With {.Yes = True}
                 answers.Answer(Of FrmDOGOVOR_Contract)(
                     Sub(d)
                         DocumentJobs.Handler(d, "btnAddOplata_Click", d.btnAddOplata, EventArgs.Empty)
                         listed = CType(d.gridOPLATA_DOGOVOR, DataGridView).RowCount
+                        row = jobs.Rows("OPLATA_DOGOVOR_SELECT", "@RESIDENT_ID", jobs.ResidentID, "@DOG_ID", a).Rows.Cast(Of DataRow).Single()
+                        ' The payment removed again from the card's list (1.18: the list's OPL_ID is the payment's key).
+                        DocumentJobs.Handler(d, "btnRemoveOplata_Click", d.btnRemoveOplata, EventArgs.Empty)
+                        left = CType(d.gridOPLATA_DOGOVOR, DataGridView).RowCount
                     End Sub)
                 answers.Answer(Of FrmOPLATA_DOGOVORD)(
                     Sub(p)
@@ -162,11 +165,13 @@ Public Class Jobs05_09EditorsTests
                         p.btnSave.PerformClick()
                     End Sub)
                 frm.Edit()
-                Assert.True(answers.Texts.Count = 1, String.Join(" | ", answers.Texts))
+                Assert.True(answers.Texts.Count = 3, String.Join(" | ", answers.Texts))
                 Assert.Contains("Информация платежа другого Банка добавлена в базу данных.", answers.Texts(0))
+                Assert.Contains("Информация платежа другого Банка удалена.", answers.Texts(2))
             End Using
             Assert.Equal(1, listed)
-            Dim row = jobs.Rows("OPLATA_DOGOVOR_SELECT", "@RESIDENT_ID", jobs.ResidentID, "@DOG_ID", a).Rows.Cast(Of DataRow).Single()
+            Assert.Equal(0, left)
+            Assert.Empty(jobs.Rows("OPLATA_DOGOVOR_SELECT", "@RESIDENT_ID", jobs.ResidentID, "@DOG_ID", a).Rows)
             Assert.Equal(400D, CDec(row("SUMP")))
             Assert.Equal("10100", CStr(row("KODOP")))
             Assert.Equal("2000/0000", CStr(row("REGNB")))
@@ -428,7 +433,8 @@ Public Class Jobs05_09EditorsTests
                     Assert.Contains("Формирование XML-файла выполнено.", answers.Texts(0))
                 End Using
                 Assert.StartsWith("PS" & NumberOf(jobs, ps).Replace("/", "_") & "_", name)
-                Dim xml = IO.File.ReadAllText(IO.Path.Combine(folder, name), Text.Encoding.GetEncoding(1251))
+                Dim xml = Text.Encoding.GetEncoding(1251).GetString(IO.File.ReadAllBytes(IO.Path.Combine(folder, name)))
+                Assert.StartsWith("<?xml version=""1.0"" encoding=""windows-1251""?>", xml)
                 Assert.Contains("Lieferant GmbH", xml)
                 Assert.Contains("ГЕРМАНИЯ", xml)
             End Using
@@ -510,18 +516,15 @@ Public Class Jobs05_09EditorsTests
         End Try
     End Sub
 
-    ''' <summary>Operation codes (offered for payments under contracts: 10100 yes, 10200 no) and payment signs.</summary>
+    ''' <summary>The tuner's starting marks: operation codes offered for payments under contracts (10100 yes, 10200 no).</summary>
     Private Shared Sub OperationCodes(jobs As DocumentJobs)
         jobs.Insert("VIDOP_INSERT", "@RC", "@TYPE", 0, "@KOD", "10100", "@NAMEOP", "Аванс", "@PRIZ_138", "2", "@KODOP_FOR_KONTRAKT", "1")
         jobs.Insert("VIDOP_INSERT", "@RC", "@TYPE", 0, "@KOD", "10200", "@NAMEOP", "Оплата", "@PRIZ_138", "2", "@KODOP_FOR_KONTRAKT", "0")
-        jobs.Insert("VID_OPLATA_DIRECTION_INSERT", "@RC", "@KOD", "1", "@NAME_DIRECTION", "зачисление")
-        jobs.Insert("VID_OPLATA_DIRECTION_INSERT", "@RC", "@KOD", "2", "@NAME_DIRECTION", "списание")
     End Sub
 
     <Fact>
     Public Sub AddCurrencyOperationCertificate_SavesItsFirstOperation() ' 8.3
         Using jobs As New DocumentJobs(db)
-            OperationCodes(jobs)
             Dim frm = jobs.Open(Of FrmMDI_VO)(MDI.MDIForm.VO)
             Dim number As String = Nothing
             Using answers = New ModalAnswers() With {.Yes = True}
@@ -579,7 +582,6 @@ Public Class Jobs05_09EditorsTests
     <Fact>
     Public Sub AddOperationToTheCurrentCertificate_NumbersItNext() ' 8.4
         Using jobs As New DocumentJobs(db)
-            OperationCodes(jobs)
             Dim first = Operation(jobs)
             Dim frm = jobs.Open(Of FrmMDI_SVO)(MDI.MDIForm.SVO)
             Dim npp As String = Nothing
@@ -606,7 +608,6 @@ Public Class Jobs05_09EditorsTests
     <Fact>
     Public Sub EditOperation_SavesTheChangedCard() ' 8.5
         Using jobs As New DocumentJobs(db)
-            OperationCodes(jobs)
             Dim a = Operation(jobs)
             Dim frm = jobs.Open(Of FrmMDI_VO)(MDI.MDIForm.VO)
             Dim shown As String = Nothing
@@ -631,9 +632,6 @@ Public Class Jobs05_09EditorsTests
     <Fact>
     Public Sub OperationToPayment_OpensThePaymentCardFilledFromTheOperation() ' 8.8
         Using jobs As New DocumentJobs(db)
-            OperationCodes(jobs)
-            jobs.Insert("VID_USLUG_INSERT", "@RC", "@KOD", "1", "@NAME_USLUG", "Услуги")
-            jobs.Insert("VID_DIRECTION_INSERT", "@RC", "@KOD", "1", "@NAME", "ввоз")
             Operation(jobs)
             Dim frm = jobs.Open(Of FrmMDI_VO)(MDI.MDIForm.VO)
             Dim shown As String = Nothing, sum As Decimal

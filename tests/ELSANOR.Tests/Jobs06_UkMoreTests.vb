@@ -180,6 +180,8 @@ Public Class Jobs06_UkMoreTests
                                        End Sub), DialogResult.Yes)
 
             Assert.Equal("Информация о постановке на учёт кредитного договора добавлена в базу данных.", jobs.Messages.Last())
+            ' The card's check of the norms ran (PS_CHECK_VIOLATIONS).
+            Assert.DoesNotContain(jobs.Messages, Function(m) m.Contains("PS_CHECK_VIOLATIONS"))
             Dim uk = jobs.Rows("UK_SELECT", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single()
             Assert.Matches("^" & Common.gBaseDate.ToString("yyMM") & "[0-9]{4}/1000/0000/5/1$", CStr(uk("N_PS")))
             Assert.Equal(dog, CInt(uk("DOG_ID")))
@@ -191,8 +193,7 @@ Public Class Jobs06_UkMoreTests
     Public Sub ReRegisterDealPassport_AddsTheNextReRegistration() ' 6.5 (a passport of 117-И with one re-registration)
         Using jobs As New DocumentJobs(db)
             Dim a = Registered(jobs, "06120001/1000/0000/1/0", priz138:="")
-            Dim dog = jobs.Insert("DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", jobs.ResidentID, "@DOG_ID_ORIGINAL", 0,
-                                  "@VID_KONTR", "1", "@N_KONTR", "К-1", "@D_KONTR", New Date(2006, 11, 10), "@KVALK", "840", "@SUMK", 1000D, "@D_END", New Date(2026, 12, 31))
+            Dim dog = jobs.AddContract("К-1")
             jobs.Rows("UK_UPDATE", "@PS_ID", a, "@DOG_ID", dog, "@DOG_NPP", 1, "@D_PS", New Date(2006, 12, 1))
             jobs.Insert("RAZRESH_INSERT", "@RAZR_ID", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a, "@VALK", "840", "@SUM_RAZR", 1000D)
             jobs.Insert("PS_MOD_INSERT", "@MOD_ID", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a, "@N_PS_MOD", "1", "@D_PS_MOD", New Date(2007, 3, 1))
@@ -298,19 +299,25 @@ Public Class Jobs06_UkMoreTests
         End Using
     End Sub
 
+    ''' <summary>A 172-У request of the UK formed in its card («Сформировать» on the tab «172-У»), after a payment for gas entered under it.</summary>
+    Friend Shared Sub RequestFormed(jobs As DocumentJobs, ps As Integer)
+        jobs.AddPayment("100", kodop:="11100", dRefer:="01.03.2024", nPS:=CStr(jobs.Rows("UK_SELECT", "@PS_ID", ps).Rows(0)("N_PS")))
+        ReadBCCASSET()
+        Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+        frm.Table.CurrentCell = frm.Table.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PS_ID").Value) = ps).Cells("PS_ID")
+        jobs.Driving(Of FrmUK_Contract)(Sub() frm.Edit(),
+            Sub(card) OnCard(card, Sub()
+                                       Pick(card, "cmbU172InfoResult", "требования соблюдены")
+                                       DocumentJobs.Handler(card, "btnU172CreateRequest_Click", card, EventArgs.Empty)
+                                   End Sub), DialogResult.Yes)
+    End Sub
+
     <Fact>
     Public Sub GasPaymentRequest172U_IsFormedWithItsMessages() ' 6.7 (the UK's counterparty, transfer row and payment as the VBK reads them)
         Using jobs As New DocumentJobs(db)
             Dim a = Registered(jobs, "24020001/1481/0000/1/1")
-            jobs.Insert("OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a, "@DIRECTION", "1", "@D_REFER", New Date(2024, 3, 1), "@KODOP", "11100", "@VALP", "840", "@SUMP", 100D)
-            ReadBCCASSET()
-            Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
 
-            jobs.Driving(Of FrmUK_Contract)(Sub() frm.Edit(),
-                Sub(card) OnCard(card, Sub()
-                                           Pick(card, "cmbU172InfoResult", "требования соблюдены")
-                                           DocumentJobs.Handler(card, "btnU172CreateRequest_Click", card, EventArgs.Empty)
-                                       End Sub), DialogResult.Yes)
+            RequestFormed(jobs, a)
 
             Assert.StartsWith("Запрос на предоставление сведений сформирован.", jobs.Messages.Last())
             Dim request = jobs.Rows("U172_INFO_SELECT", "@PS_ID", a).Rows.Cast(Of DataRow).Single()
