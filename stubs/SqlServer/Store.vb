@@ -98,7 +98,7 @@ Public Class SqlStore
             ' THIRD_PARTY_LOCK closes or opens a third party for editing as the *_CLOSE_OPEN procedures do (@PR_CLOSE).
             If name = "THIRD_PARTY_LOCK" Then name = "THIRD_PARTY_CLOSE_OPEN"
             If name = "RESIDENTS_MOVE" OrElse name = "PS_MOVE" OrElse name = "DOGOVOR_MOVE" Then Return MoveToClient(args)
-            If name = "EXPORT_TO_SELNEZO" OrElse name.EndsWith("_CHECK_BEFORE_EXPORT_TO_SELNEZO") Then Return ExportToClient(name, args)
+            If name = "EXPORT_TO_SELNEZO" OrElse name = "EXPORT_TO_SELNEZO_BY_PART" OrElse name.EndsWith("_CHECK_BEFORE_EXPORT_TO_SELNEZO") Then Return ExportToClient(name, args)
             If CallFunction(name, args, res) Then Return res
             If name = "DOCUMENTS_CLOSE_OPEN" Then Return CloseOpenDocuments(args)
             If name.EndsWith("_SAVE_VALUE") Then Return SaveValue(name.Substring(0, name.Length - "_SAVE_VALUE".Length), args)
@@ -762,7 +762,7 @@ Public Class SqlStore
         "PS_MOD_DELETED", "PS_PEREVOD_DELETED", "OPLATA_VBK_DELETED", "SPR_CONFIRM_VBK_DELETED", "PS_THIRD_PARTY_DELETED", "DOGOVOR_IN_PART",
         "PS_IV_I", "PS_IV_II", "PS_IV_I_VBK", "PS_IV_II_VBK", "GTD_ERRORS"}
 
-    ''' <summary>EXPORT_TO_SELNEZO: one result set per exported table, the client's rows of it (of the one UK when @PS_ID
+    ''' <summary>EXPORT_TO_SELNEZO (and by parts): one result set per exported table, the client's rows of it (of the one UK when @PS_ID
     ''' is given), with the columns of its line in procedures.tsv besides its own; tables kept nowhere here (the
     ''' version, the statistics, the deleted rows) are empty. The checks before it (*_CHECK_BEFORE_EXPORT_TO_SELNEZO)
     ''' list the conflicting UK; none are kept here, so their lists are empty.</summary>
@@ -775,18 +775,26 @@ Public Class SqlStore
         procs.TryGetValue(name, info)
         Dim named = If(info IsNot Nothing AndAlso info.Sets.Count > 0, info.Sets(0), New List(Of String))
         Dim res As New CallResult()
-        For Each tableName In If(name = "EXPORT_TO_SELNEZO", ExportedToClient, {""})
+        ' By parts (EXPORT_TO_SELNEZO_BY_PART): each call answers the rows not yet handed out for the export @D_UNLOAD_FIX,
+        ' at most @REC_COUNT_LIMIT of them, and marks them handed out (D_UNLOAD_SELNEZO), so the calls end with no rows.
+        Dim byPart = name = "EXPORT_TO_SELNEZO_BY_PART"
+        Dim left = If(byPart AndAlso passed.ContainsKey("REC_COUNT_LIMIT"), CInt(Amount(passed("REC_COUNT_LIMIT"))), Integer.MaxValue)
+        For Each tableName In If(name.StartsWith("EXPORT_TO_SELNEZO"), ExportedToClient, {""})
             Dim t As Table = Nothing
             If Not tables.TryGetValue(tableName, t) Then t = New Table()
             Dim rs As New ResultSet()
             rs.Columns.AddRange(named.Concat(t.Columns.Where(Function(c) Not named.Contains(c, StringComparer.OrdinalIgnoreCase))))
             If rs.Columns.Count = 0 Then rs.Columns.Add("RC")
             For Each r In t.Rows.Where(Function(x) Normal(Cell(x, "RESIDENT_ID")) = Normal(passed("RESIDENT_ID")) AndAlso
-                                           (Not passed.ContainsKey("PS_ID") OrElse TypeOf passed("PS_ID") Is DBNull OrElse Normal(Cell(x, "PS_ID")) = Normal(passed("PS_ID"))))
+                                           (Not passed.ContainsKey("PS_ID") OrElse TypeOf passed("PS_ID") Is DBNull OrElse Normal(Cell(x, "PS_ID")) = Normal(passed("PS_ID"))) AndAlso
+                                           (Not byPart OrElse Normal(Cell(x, "D_UNLOAD_SELNEZO")) <> Normal(passed("D_UNLOAD_FIX")))).ToList()
+                If left <= 0 Then Exit For
+                If byPart Then r("D_UNLOAD_SELNEZO") = passed("D_UNLOAD_FIX") : AddColumn(t, "D_UNLOAD_SELNEZO") : left -= 1
                 rs.Rows.Add(rs.Columns.Select(Function(c) Cell(r, c)).ToArray())
             Next
             res.Sets.Add(rs)
         Next
+        If byPart Then Save()
         Return res
     End Function
 

@@ -49,6 +49,45 @@ Public Class Jobs15_ClientExchangeTests
         End Try
     End Sub
 
+    ' 15.1 «Несколько файлов»: the chosen client's records are handed out in parts, each file its next part; with
+    ' fewer records than a part holds, one file with all of them.
+    <Fact>
+    Public Sub SendToClient_ByPartsWritesTheRecordsOnce()
+        Dim inn = "77" & New Random().Next(10000000, 99999999)
+        Dim id = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@TYPE", "U", "@NAMER", "ООО «По частям»", "@NAMER_FOR_LIST", "ООО «По частям»", "@INN", inn)
+        Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", id, "@N_PS", "24010003/1481/0000/2/1")
+        Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", id, "@N_PS", "24010004/1481/0000/2/1")
+        Dim folder = Path.Combine(Path.GetTempPath(), "selnezo_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Dim main = MainWindow()
+        Try
+            ShowMain(main)
+            Using answers = New ModalAnswers With {.Yes = True}
+                answers.Answer(Of FrmSELNEZO_EXPORT)(
+                    Sub(f)
+                        f.cmbResidents.SelectedValue = id
+                        f.cmbByPart.SelectedIndex = 1
+                        f.tbPath.Text = folder & "/"
+                        f.tbPathProtocol.Text = folder & "/"
+                        f.btnSend.PerformClick()
+                    End Sub)
+                Run(main, "mnuExportToClient_Click")
+                Assert.True(answers.Texts.Any(Function(t) t.Contains("Файлы для передачи сформированы")), String.Join(" | ", answers.Texts))
+            End Using
+        Finally
+            CloseMainWindow()
+        End Try
+        Try
+            Dim sent = Directory.GetFiles(folder, "*_" & inn & "_*.obu").Single()
+            Dim received As New DataSet()
+            received.ReadXmlSchema(sent & ".s")
+            received.ReadXml(sent)
+            Assert.Equal({"24010003/1481/0000/2/1", "24010004/1481/0000/2/1"}, received.Tables("PS").Rows.Cast(Of DataRow).Select(Function(r) r("N_PS").ToString()).ToArray())
+        Finally
+            Directory.Delete(folder, True)
+        End Try
+    End Sub
+
     ' 15.2 Обмен с ВК УВЭД → Приём информации от Клиента Банка: the client programme's file (data and schema, the bank's
     ' register number and the client's INN as its namespace) is read, its client found by the INN and its documents
     ' counted for loading.
