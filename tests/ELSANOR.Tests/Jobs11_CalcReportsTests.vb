@@ -531,8 +531,8 @@ Public Class Jobs11_CalcReportsTests
         Assert.Contains(lines, Function(l) l.StartsWith("044525000" & vbTab) AndAlso l.EndsWith(vbTab & "F402" & vbTab & "1" & vbTab & "3" & vbTab & "978" & vbTab & "$empty$"))
     End Sub
 
-    ' 11.40 Additional: UK with violations of 173-ФЗ art. 19 p.1 item 1 to Excel: the chosen client's UK with their
-    ' linked violations and documents are laid out in the workbook shown.
+    ' 11.40 Additional: UK with violations of 173-ФЗ art. 19 p.1 items 1 and 2 to Excel: the chosen client's UK with
+    ' their linked violations and documents (item 2: payments) are laid out in a workbook shown for each item.
     <Fact>
     Public Sub Violations173ToExcel_ListsTheClientsUK()
         Dim client = SavedClient("ООО «Нарушения 173»")
@@ -546,7 +546,7 @@ Public Class Jobs11_CalcReportsTests
             Sub(f)
                 Pick(f.cmbResidents, "ООО «Нарушения 173»")
                 f.chk173_1_1.Checked = True
-                f.chk173_1_2.Checked = False
+                f.chk173_1_2.Checked = True
                 f.chkVSend.Checked = True
                 f.btnOpenInExcel.PerformClick()
             End Sub)
@@ -564,8 +564,9 @@ Public Class Jobs11_CalcReportsTests
                     Return book.Worksheet(1).CellsUsed().Any(Function(c) c.GetString() = "25010173/1000/0000/2/1")
                 End Using
             End Function).ToList()
-        Assert.Single(written)
-        File.Delete(written(0))
+        ' Items 1 and 2 each have their workbook.
+        Assert.Equal(2, written.Count)
+        written.ForEach(Sub(f) File.Delete(f))
     End Sub
 
     ' 11.3 0409664 report for a period: the checks pass, the period is calculated and the signatories are kept for
