@@ -217,7 +217,7 @@ Partial Public Class FrmPereofAllPS
             Return True
         Catch ex As Exception
             If Not String.IsNullOrEmpty(ex.Message) Then BCCAS.Message.Warning(ex.Message, Me.Text)
-            ' The tab that failed is opened so the focused control is visible; a text is selected in it, the UK list is focused.
+            ' The tab that failed is opened so the focused control is visible (its text selected; the UK list is just focused).
             tabPS_Pereof.SelectedTab = tpg
             If ctrl Is gridPS Then gridPS.Focus() Else SelectTextInControl(ctrl)
             Return False

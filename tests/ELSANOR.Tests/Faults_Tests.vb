@@ -10,11 +10,10 @@ Public Class Faults_Tests
         Me.db = db
     End Sub
 
-    ''' <summary>A client as its card (FrmRESIDENT) saves it; the name the lists show is the database's.</summary>
+    ''' <summary>A client with its name only; the name the lists show is the database's.</summary>
     Private Function NewClient(prefix As String) As Tuple(Of Integer, String)
         Dim name = "ООО «" & prefix & " " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
-        Return Tuple.Create(Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@TELEX", "", "@TYPE", "U", "@PR_REZ", "R", "@NAMER", name,
-                                   "@NAMER_S", "", "@INN", "", "@KSTR", "643", "@UID", BCCAS.Current.User.UID), name)
+        Return Tuple.Create(Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@TYPE", "U", "@NAMER", name), name)
     End Function
 
     ''' <summary>Makes the client current as the main window's «Клиент Банка» combo does; it must not be the list's first.</summary>
@@ -162,11 +161,13 @@ Public Class Faults_Tests
         End Try
     End Sub
 
-    ' 16.23 «Распределение платежей» for a payment made without a contract: the window of its distribution over PD
-    ' opens on the payment.
+    ' 16.23 «Распределение платежей» for a payment made without a contract (its client has one, so the list shows all
+    ' the client's payments): the window of its distribution over PD opens on the payment.
     <Fact>
     Public Sub DistributePayment_WithoutAContractOpens()
         Dim client = NewClient("Без контракта")
+        Insert(db.ConnectionString(), "DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", client.Item1, "@DOG_NPP", 1, "@VID_KONTR", "1",
+               "@N_KONTR", "И-" & client.Item1, "@D_KONTR", New Date(2026, 1, 10))
         Dim paid = Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client.Item1, "@DIRECTION", "1", "@KODOP", "10100",
                           "@D_REFER", New Date(2026, 1, 20), "@VALK", "840", "@SUMK", 500D)
         Dim opened = False

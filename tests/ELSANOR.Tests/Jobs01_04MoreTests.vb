@@ -42,7 +42,8 @@ Public Class Jobs01_04MoreTests
                 Run(main, "mnuFind_Click")
                 Dim search = FFrmSearch
                 search.tabGlobalSearch.SelectedTab = search.tabResident
-                ' With no criterion the search is refused.
+                ' With no criterion the search is refused, also with no group chosen (as when the bank has no groups).
+                search.cmbGroups.SelectedIndex = -1
                 search.btnFindResident.PerformClick()
                 Assert.Contains(answers.Texts, Function(t) t.Contains("Задайте критерии отбора для поиска информации."))
                 search.tbINN.Text = inn
