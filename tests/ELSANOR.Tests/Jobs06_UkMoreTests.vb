@@ -188,7 +188,7 @@ Public Class Jobs06_UkMoreTests
         End Using
     End Sub
 
-    ''' <summary>The passport has one re-registration already: Mono's DataGrid of the list fails to take the focus while empty.</summary>
+    ''' <summary>The passport has one re-registration already; the one added is numbered next.</summary>
     <Fact>
     Public Sub ReRegisterDealPassport_AddsTheNextReRegistration() ' 6.5 (a passport of 117-И with one re-registration)
         Using jobs As New DocumentJobs(db)
