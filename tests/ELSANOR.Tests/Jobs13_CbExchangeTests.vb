@@ -255,11 +255,12 @@ Public Class Jobs13_CbExchangeTests
     End Sub
 
     ' 13.2 4512-У → ЭСВТ → Формирование архивных файлов: the signed messages are listed and packed into the day's
-    ' archive in the archive folder. Registering it reads FILE_ID from U4512_ESVT_INSERT's answer, which the database
-    ' stand-in does not give: the programme reports the header not added and writes no details of it.
+    ' archive in the archive folder, and the archive is registered in the journal with its message (U4512_ESVT_INSERT
+    ' answers the new header's FILE_ID; the detail names the UK of the message).
     <Fact>
     Public Sub EsvtArchive_PacksTheMessages()
-        Dim nPs = (New Random().Next(10000000, 99999999)).ToString() & "/1000/0000/1/1"
+        Dim nPs As String = Nothing, psID As Integer
+        ClientWithUk(nPs, psID)
         Dim messages = NewFolder(), archives = NewFolder(), protocols = NewFolder()
         ReadBCCASSET()
         Dim message = Path.Combine(messages, VK.MakeXMlFileName_138(nPs))
@@ -283,7 +284,7 @@ Public Class Jobs13_CbExchangeTests
                 End Sub)
                 answers.Yes = True
                 Run(main, "mnuESVT_Arj_Click")
-                Assert.Contains(answers.Texts, Function(t) t.Contains("Ошибка при добавлении заголовка архивного файла.") AndAlso t.Contains("FILE_ID"))
+                Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("Ошибка"))
             End Using
         Finally
             CloseMainWindow()
@@ -293,7 +294,12 @@ Public Class Jobs13_CbExchangeTests
         End Try
         Assert.Equal({Path.GetFileName(message)}, listed)
         Assert.Contains(Path.GetFileName(message), ArjListing(Directory.GetFiles(archives).Single()))
-        Assert.Equal(before + 1, Rows(db.ConnectionString(), "U4512_ESVT_SELECT").Rows.Count)
+        Dim journal = Rows(db.ConnectionString(), "U4512_ESVT_SELECT").Rows
+        Assert.Equal(before + 1, journal.Count)
+        Dim header = journal(journal.Count - 1)
+        Assert.Equal(Path.GetFileName(Directory.GetFiles(archives).Single()), CStr(header("ARJFILENAME")))
+        Dim details = Rows(db.ConnectionString(), "U4512_ESVT_DETAILS_SELECT_BY_FILE_ID", "@FILE_ID", header("FILE_ID")).Rows
+        Assert.Equal(psID, CInt(details.Cast(Of DataRow).Single()("PS_ID")))
     End Sub
 
     ' 13.21 4498-У → Выявление нарушений: detection for the chosen period is run and its violations listed, those of
