@@ -114,6 +114,7 @@ Public Class SqlStore
             If name = "XML_VBK_CONTRACT_IMPORT" OrElse name = "XML_VBK_CREDIT_IMPORT" Then Return ImportVbk(args)
             If name = "GTD_INSERT" Then Return GtdInsert(args)
             If name = "U172_INFO_CHECK_COMPLIANCE" Then Return GasPaymentCheck(args)
+            If name = "U4498_ARHOS_MAKE_ARH_AND_ONE_OS" OrElse name = "U4498_ARHOS_MAKE_PROTOCOL" Then Return ViolationsArchive(name, args)
             If Text.RegularExpressions.Regex.IsMatch(name, "^F664_4_R\d_EXPORT") AndAlso procs.ContainsKey(name) AndAlso procs(name).Table = "" Then Return FiguresNotKept(procs(name))
             If name = "VBK_LIST_TO_CB_S102" Then Return ClosedUksToSend(args)
             ' A VBK logged as sent to the Bank of Russia is stamped with the time it was logged.
@@ -1588,6 +1589,98 @@ Public Class SqlStore
             If version IsNot Nothing Then Return Cell(version, column)
         End If
         Return Answer(column, Nothing, Nothing, Nothing, NoArgs)
+    End Function
+
+    ' ---------------------------------------------------------------- archives sent to the Bank of Russia (4498-У)
+
+    ''' <summary>U4498_ARHOS_MAKE_ARH_AND_ONE_OS: the violations of the passed period (@YEAR, @MONTH, @DECADE) not yet in an
+    ''' archive go into a new one (RETURN 10 when there are none, 20 past 999 archives of the day @DATE_F): a U4498_ARHOS row
+    ''' with the passed values, the next ARJ_ID, the next NUM_ARJ of the day, the archive's name as the form shows it
+    ''' (ARHOS, period, bank's number, day, number), the message's name (the archive's, .xml) and a plain message listing
+    ''' the violations by their stored columns (the real message's text is the database's). U4498_ARHOS_MAKE_PROTOCOL:
+    ''' the archive @ARJ_ID with its creation time, performer and the period's counts, and its violations with the client,
+    ''' UK and norm joined.</summary>
+    Private Function ViolationsArchive(name As String, args As List(Of SqlArg)) As CallResult
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim archives As Table = Nothing, violations As Table = Nothing
+        If Not tables.TryGetValue("U4498_ARHOS", archives) Then archives = New Table()
+        If Not tables.TryGetValue("VIOLATIONS", violations) Then violations = New Table()
+        Dim number = Function(v As Object) If(TypeOf v Is DBNull OrElse v Is Nothing, -1, CInt(Amount(v)))
+        Dim inPeriod = Function(r As Dictionary(Of String, Object), a As Dictionary(Of String, Object)) _
+            {"YEAR", "MONTH", "DECADE"}.All(Function(k) number(Cell(r, k)) = number(Cell(a, k))) AndAlso Normal(Cell(r, "BANK_ID")) = Normal(Cell(a, "BANK_ID"))
+        Dim res As CallResult
+        If name = "U4498_ARHOS_MAKE_ARH_AND_ONE_OS" Then
+            Dim chosen = violations.Rows.Where(Function(r) inPeriod(r, passed) AndAlso TypeOf Cell(r, "ARJ_ID") Is DBNull).ToList()
+            Dim day = TdsType.ToDate(passed("DATE_F")).Date
+            Dim numArj = 1 + archives.Rows.Where(Function(r) Not TypeOf Cell(r, "DATE_F") Is DBNull AndAlso TdsType.ToDate(Cell(r, "DATE_F")).Date = day).
+                                          Select(Function(r) number(Cell(r, "NUM_ARJ"))).DefaultIfEmpty(0).Max()
+            If chosen.Count = 0 OrElse numArj > 999 Then
+                res = StatusAnswer(If(chosen.Count = 0, 10, 20))
+                res.Status = If(chosen.Count = 0, 10, 20)
+                Return res
+            End If
+            Dim row As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+            For Each kv In passed.Where(Function(x) Not IsStatus(x.Key) AndAlso Not {"ARJ_ID", "NUM_ARJ", "ARJ_FILENAME", "OS_FILENAME", "OS_XML"}.Contains(x.Key.ToUpperInvariant()))
+                row(kv.Key) = kv.Value
+            Next
+            For Each k In {"YEAR", "MONTH", "DECADE"}
+                row(k) = number(passed(k))
+            Next
+            row("ARJ_ID") = NextId(archives, "ARJ_ID")
+            row("NUM_ARJ") = numArj
+            row("ARJ_D_CREATE") = Now
+            row("FIO") = String.Join(" ", {"FIO_F", "FIO_I", "FIO_O"}.Select(Function(k) TdsType.ToText(Cell(passed, k)).Trim()).Where(Function(x) x <> ""))
+            Dim stem = "ARHOS" & CInt(row("YEAR")).ToString("0000").Substring(2) & CInt(row("MONTH")).ToString("00") & "0" & CInt(row("DECADE")) & "_" &
+                       TdsType.ToText(BankRegNumber(passed("BANK_ID"))).Trim().Replace("/", "_") & "_" & day.ToString("yyyyMMdd") & "_" & numArj.ToString("000")
+            row("ARJ_FILENAME") = stem & ".arj"
+            row("OS_FILENAME") = stem & ".xml"
+            row("COUNT_V_ALL") = chosen.Count
+            Dim message As New XElement("U4498_ARHOS", New XAttribute("ARJ_ID", row("ARJ_ID")), New XAttribute("NUM_ARJ", numArj))
+            For Each v In chosen
+                v("ARJ_ID") = row("ARJ_ID")
+                message.Add(New XElement("VIOLATIONS", v.Where(Function(kv) Not TypeOf kv.Value Is DBNull AndAlso Not IsStatus(kv.Key)).Select(Function(kv) New XAttribute(kv.Key, TdsType.ToText(kv.Value)))))
+            Next
+            AddColumn(violations, "ARJ_ID")
+            AddRow("U4498_ARHOS", archives, row)
+            res = StatusAnswer(0)
+            For Each k In {"ARJ_ID", "NUM_ARJ", "ARJ_FILENAME", "OS_FILENAME"}
+                res.Outputs(k) = row(k)
+            Next
+            res.Outputs("OS_XML") = message.ToString()
+            Return res
+        End If
+        Dim archive = archives.Rows.FirstOrDefault(Function(r) Normal(Cell(r, "ARJ_ID")) = Normal(Cell(passed, "ARJ_ID")))
+        res = New CallResult()
+        Dim head As New ResultSet(), listed As New ResultSet()
+        head.Columns.AddRange(procs(name).Sets(0))
+        listed.Columns.AddRange(procs(name).Sets(1))
+        res.Sets.Add(head) : res.Sets.Add(listed)
+        If archive Is Nothing Then Return res
+        Dim period = violations.Rows.Where(Function(r) inPeriod(r, archive)).ToList()
+        Dim asDate = Function(v As Object) If(TypeOf v Is DBNull, v, CObj(TdsType.ToDate(v)))
+        head.Rows.Add(head.Columns.Select(Function(c)
+                                              Select Case c
+                                                  Case "VIOLATION_TOTAL_COUNT" : Return CObj(period.Count)
+                                                  Case "VIOLATION_ARH_COUNT" : Return CObj(period.Where(Function(r) Normal(Cell(r, "ARJ_ID")) = Normal(archive("ARJ_ID"))).Count())
+                                                  Case "VIOLATION_BEFORE_COUNT" : Return CObj(period.Where(Function(r) Not TypeOf Cell(r, "ARJ_ID") Is DBNull AndAlso Normal(Cell(r, "ARJ_ID")) <> Normal(archive("ARJ_ID"))).Count())
+                                                  Case Else : Return Cell(archive, c)
+                                              End Select
+                                          End Function).ToArray())
+        For Each v In period.Where(Function(r) Normal(Cell(r, "ARJ_ID")) = Normal(archive("ARJ_ID")))
+            Dim uk = Cell(v, "PS_ID")
+            listed.Rows.Add(listed.Columns.Select(Function(c)
+                                                      Select Case c
+                                                          Case "NAMER" : Return Lookup("RESIDENTS", "RESIDENT_ID", Cell(v, "RESIDENT_ID"), "NAMER")
+                                                          Case "NPA" : Return Lookup("TYPES_VIOLATIONS", "VIOLATION_TYPE", Cell(v, "VIOLATION_TYPE"), "NAME_REGULATORY_ACT")
+                                                          Case "N_PS" : Return Lookup("PS", "PS_ID", uk, "N_PS")
+                                                          Case "D_PS" : Return asDate(Lookup("PS", "PS_ID", uk, "D_PS"))
+                                                          Case "DATE_VIOLATION", "D_PRED", "D_KONTR" : Return asDate(Cell(v, c))
+                                                          Case "SUM_VIOLATION" : Return If(TypeOf Cell(v, c) Is DBNull, Cell(v, c), CObj(Amount(Cell(v, c))))
+                                                          Case Else : Return Cell(v, c)
+                                                      End Select
+                                                  End Function).ToArray())
+        Next
+        Return res
     End Function
 
     ' ---------------------------------------------------------------- scalar functions (notes/db.md §1.2, §6)

@@ -413,30 +413,27 @@ Public Class Jobs13_BuildTests
         Assert.Contains(name, ArjListing(Path.Combine(archives, "ARHSPD250701_1000_0000_" & Format(Common.gBaseDate, "yyyyMMdd") & "_001.arj")))
     End Sub
 
-    ' 13.25 4498-У → Формирование ЭС и архивных файлов: the message about the decade's violations that the database composes
-    ' and registers with its archive is written under its name into the day's folder, declared utf-8, and packed into
-    ' the registered archive in the archive folder. The protocol after it reads what the database computes for the
-    ' archive (its date, the performer, the violation counts), which the database stand-in does not answer: it ends
-    ' in an InvalidCastException in MakeProtocol.
+    ' 13.25 4498-У → Формирование ЭС и архивных файлов: the decade's violation not yet sent goes into a new archive that the
+    ' database registers with its message: the message is written under its name into the day's folder, declared utf-8,
+    ' packed into the registered archive in the archive folder, and the protocol lists the violation with its counts.
     <Fact>
     Public Sub ViolationsMessage_WritesTheMessageAndPacksItIntoTheArchive()
         ReadBCCASSET()
         Dim messages = NewFolder(), archives = NewFolder(), protocols = NewFolder()
+        Dim nPs As String = Nothing, psID As Integer
+        Dim client = ClientWithUk(nPs, psID)
+        ' The violation of the last decade of August 2025 as the violation card saves it (Frm4498U_ADD.4.vb:73).
+        Dim norm = Insert(db.ConnectionString(), "TYPES_VIOLATIONS_INSERT", "@VIOLATION_TYPE", "@N_ACCEPT_AKT", "181-И",
+                          "@D_ACCEPT_AKT", New Date(2017, 8, 16), "@N_PUNKT", "5.7", "@NAME_REGULATORY_ACT", "Инструкция 181-И")
+        Dim violation = Insert(db.ConnectionString(), "VIOLATIONS_INSERT", "@VIOLATION_ID", "@UID", 1, "@YEAR", "2025", "@MONTH", "08", "@DECADE", 3,
+                               "@RESIDENT_ID", client, "@DATE_VIOLATION", New Date(2025, 8, 25), "@KOD_VAL", "840", "@SUM_VIOLATION", 1500D,
+                               "@VIOLATION_TYPE", norm, "@PS_ID", psID, "@VIOLATION_NPP", 0)
         Dim bank = "Банк " & Guid.NewGuid().ToString("N").Substring(0, 6)
-        Dim day = Common.gBaseDate.Date
-        Dim osName = "OS" & New Random().Next(100000, 999999) & ".xml"
-        ' What U4498_ARHOS_MAKE_ARH_AND_ONE_OS registers and composes for the last decade of August 2025 and this performer.
-        Dim arjID = Insert(db.ConnectionString(), "U4498_ARHOS_INSERT", "@ARJ_ID", "@YEAR", 2025, "@MONTH", 8, "@DECADE", 3,
-                           "@DATE_F", day, "@DATE_O", day, "@ARJ_FILEPATH", archives, "@OS_PATH", messages & "\" & Format(Date.Now, "dd.MM.yyyy"),
-                           "@BANK_NAME", bank, "@DOLGNOST", "Специалист", "@FIO_F", "Иванов", "@FIO_I", "Иван", "@FIO_O", "", "@TELEFON", "100-00-00", "@EMAIL", "",
-                           "@NUM_ARJ", 1, "@ARJ_FILENAME", "AO1000_0000_20250831_001.ARJ", "@OS_FILENAME", osName,
-                           "@OS_XML", "<ЭС><Нарушение КодВал=""840""/></ЭС>")
         Dim main = MainWindow()
         Dim kept = Common.gPathProtokol
         Common.gPathProtokol = protocols
-        Dim failure As Exception
         Try
-            Dim answers = New ModalAnswers().Answer(Of Frm4498U_ES)(
+            Using answers = New ModalAnswers().Answer(Of Frm4498U_ES)(
                 Sub(f)
                     f.cmbYear.SelectedItem = "2025"
                     f.cmbMonth.SelectedIndex = 7
@@ -449,19 +446,24 @@ Public Class Jobs13_BuildTests
                     f.tbTEL.Text = "100-00-00" : f.tbEMAIL.Text = ""
                     f.btnCreateArchive.PerformClick()
                 End Sub)
-            Run(main, "Mnu4498U_MakeES_Click")
-            failure = Record.Exception(AddressOf answers.Dispose)
+                Run(main, "Mnu4498U_MakeES_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("сформирован архивный файл"))
+            End Using
         Finally
             CloseMainWindow()
             Common.gPathProtokol = kept
         End Try
+        Dim archive = Rows(db.ConnectionString(), "U4498_ARHOS_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CStr(r("BANK_NAME")) = bank)
+        Dim osName = CStr(archive("OS_FILENAME"))
         Dim message = XDocument.Load(Path.Combine(messages, Format(Date.Now, "dd.MM.yyyy"), osName))
         Assert.Equal("utf-8", message.Declaration.Encoding)
-        Assert.Equal("840", CStr(message.Root.Element("Нарушение").Attribute("КодВал")))
-        Assert.IsType(Of InvalidCastException)(failure.InnerException)
-        Assert.Contains("Frm4498U_ES.MakeProtocol", failure.InnerException.StackTrace)
-        Assert.Contains(osName, ArjListing(Path.Combine(archives, "AO1000_0000_20250831_001.ARJ")))
-        Assert.Contains(Rows(db.ConnectionString(), "U4498_ARHOS_SELECT").Rows.Cast(Of DataRow), Function(r) CInt(r("ARJ_ID")) = arjID)
+        Assert.Contains(message.Root.Descendants(), Function(e) CStr(e.Attribute("VIOLATION_ID")) = violation.ToString())
+        Assert.StartsWith("ARHOS250803_", CStr(archive("ARJ_FILENAME")))
+        Assert.Contains(osName, ArjListing(Path.Combine(archives, CStr(archive("ARJ_FILENAME")))))
+        Dim protocol = File.ReadAllText(Directory.GetFiles(protocols, "4498U_*.txt").Single())
+        Assert.Contains(nPs, protocol)
+        Assert.Contains("Иванов Иван", protocol)
+        Assert.Equal(CInt(archive("ARJ_ID")), CInt(Rows(db.ConnectionString(), "VIOLATIONS_SELECT", "@RESIDENT_ID", client).Rows(0)("ARJ_ID")))
     End Sub
 
     ' 11.2 Форма 0409665 → «Подробности расчёта»: the lines of the report the database lists are offered; for a line of
