@@ -31,7 +31,7 @@ Partial Public Class FrmImportCSV
     '
     Private Sub BtnProtokol_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnProtokol.Click
         ' WorkPath and protokol are joined directly, so WorkPath must end with "\".
-        Call Shell(WinDirectory & "\notepad.exe " & WorkPath & protokol, vbNormalFocus)
+        Call Shell(IO.Path.Combine(WinDirectory, "notepad.exe") & " " & WorkPath & protokol, vbNormalFocus)
     End Sub
     '
     'очищение полей 

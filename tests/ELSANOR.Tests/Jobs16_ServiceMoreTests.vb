@@ -105,7 +105,7 @@ Public Class Jobs16_ServiceMoreTests
         End Try
     End Sub
     ' 16.15 Loading clients from a text file: the file's line becomes a client of the bank, and the protocol, written
-    ' beside the file, counts it loaded.
+    ' beside the file, counts it loaded; «Протокол» opens it in notepad (the system folder's: here the stand-in).
     <Fact>
     Public Sub LoadClientsFromTextFile_AddsTheClientAndWritesAProtocol()
         Dim name = "ООО Из файла " & Guid.NewGuid().ToString("N").Substring(0, 6)
@@ -114,6 +114,7 @@ Public Class Jobs16_ServiceMoreTests
         Dim fields = Enumerable.Repeat("", 25).ToArray()
         fields(0) = "CSV-1615" : fields(1) = name : fields(3) = "7701001615" : fields(21) = "U" : fields(22) = "1" : fields(23) = "643"
         Dim main = MainWindow()
+        Dim notepads = Running("notepad.exe")
         Try
             ' In the encoding the loading settings name (16.16).
             IO.File.WriteAllText(IO.Path.Combine(folder, "RESIDENT.D"), String.Join("#", fields) & vbCrLf, Text.Encoding.GetEncoding(If(gCSVFormatFile = "Windows", 1251, 866)))
@@ -123,10 +124,12 @@ Public Class Jobs16_ServiceMoreTests
                     f.TBoxFileName.Text = IO.Path.Combine(folder, "RESIDENT.D")
                     f.OFD.FileName = f.TBoxFileName.Text
                     Run(f, "BtnRun_Click")
+                    Run(f, "BtnProtokol_Click")
                 End Sub)
                 Run(main, "mnuCSVLoadResident_Click")
                 Assert.Empty(answers.Texts)
             End Using
+            Assert.Equal({folder.Replace("/"c, "\"c) & "\ProtokolCSV.txt"}, Started("notepad.exe", notepads))
             Dim protocol = IO.File.ReadAllText(IO.Path.Combine(folder, "ProtokolCSV.txt"), Text.Encoding.Default)
             Assert.Contains("Всего записей 1 Успешно обработано 1 Отвергнуто 0", protocol)
             Dim all = Rows(db.ConnectionString(), "RESIDENTS_SELECT").Rows.Cast(Of DataRow)
