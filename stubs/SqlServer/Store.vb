@@ -218,6 +218,7 @@ Public Class SqlStore
                         current("ES_NO_FOR_DAY") = 1 + t.Rows.Where(Function(r) Not TypeOf Cell(r, "ES_D_CREATE") Is DBNull AndAlso TdsType.ToDate(Cell(r, "ES_D_CREATE")).Date = day).Count()
                     End If
                     If name = "DOGOVOR_INSERT" Then newKey = ContractVersion(t, current)
+                    If name = "PR211_ARJ_INSERT" Then FnsArchiveName(t, current, passed)
                     AddRow(tableName, t, current)
                     If name = "UK_INSERT" AndAlso passed.ContainsKey("D_OFORM_PEREVOD") Then CurrentRegistration(current, passed)
                     ' An earlier record (UK_PEREVOD_INSERT) goes before the UK's current one, which stays its last.
@@ -1590,6 +1591,19 @@ Public Class SqlStore
         End If
         Return Answer(column, Nothing, Nothing, Nothing, NoArgs)
     End Function
+
+    ''' <summary>PR211_ARJ_INSERT: the archive of 211-П queries is named by the name the form proposes (@FILENAME: Z, the
+    ''' bank's BIK part and the day) and its number of the day in two digits, one more than that of the day's last archive
+    ''' of the same name (the journal's details read the number back there).</summary>
+    Private Shared Sub FnsArchiveName(t As Table, row As Dictionary(Of String, Object), passed As Dictionary(Of String, Object))
+        If Not passed.ContainsKey("FILENAME") OrElse TypeOf passed("FILENAME") Is DBNull Then Return
+        Dim prefix = TdsType.ToText(passed("FILENAME")).Trim()
+        Dim n As Integer
+        Dim last = t.Rows.Select(Function(r) TdsType.ToText(Cell(r, "ARJ_FILENAME"))).
+            Where(Function(f) f.StartsWith(prefix, StringComparison.OrdinalIgnoreCase) AndAlso f.Length >= prefix.Length + 2 AndAlso Integer.TryParse(f.Substring(prefix.Length, 2), n)).
+            Select(Function(f) CInt(f.Substring(prefix.Length, 2))).DefaultIfEmpty(0).Max()
+        row("ARJ_FILENAME") = prefix & (last + 1).ToString("00")
+    End Sub
 
     ' ---------------------------------------------------------------- archives sent to the Bank of Russia (4498-У)
 

@@ -674,7 +674,12 @@ Public Class Jobs14_FtsTests
         End Try
         Assert.Equal({query & ".txt"}, listed.ToArray())
         Assert.Contains(query & ".txt", ArjListing(Directory.GetFiles(arjDir).Single()))
-        Assert.Equal(before + 1, Rows(db.ConnectionString(), "PR211_ARJ_SELECT").Rows.Count)
+        Dim journal = Rows(db.ConnectionString(), "PR211_ARJ_SELECT").Rows
+        Assert.Equal(before + 1, journal.Count)
+        ' Z, the BIK's part, the day and its number of the day (Frm211PR_ARJ.vb:384, Frm211PR_ARJ_DETAILS.vb:22).
+        Dim named = CStr(journal(journal.Count - 1)("ARJ_FILENAME"))
+        Assert.Matches("^Z" & Common.gBankBIK.Substring(4, 5) & Format(Date.Today, "yyMMdd") & "\d\d$", named)
+        Assert.Equal(named & ".arj", Path.GetFileName(Directory.GetFiles(arjDir).Single()))
         Assert.NotEqual("", Rows(db.ConnectionString(), "PR211_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("ES_ID").ToString() = CStr(esId))("ARJ_ID").ToString())
     End Sub
 
