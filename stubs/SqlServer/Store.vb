@@ -115,6 +115,7 @@ Public Class SqlStore
             If name = "GTD_INSERT" Then Return GtdInsert(args)
             If name = "U172_INFO_CHECK_COMPLIANCE" Then Return GasPaymentCheck(args)
             If name = "U4498_ARHOS_MAKE_ARH_AND_ONE_OS" OrElse name = "U4498_ARHOS_MAKE_PROTOCOL" Then Return ViolationsArchive(name, args)
+            If name = "U172_INFO_CHECK_EXIST" Then Return GasRequestExists(args)
             If Text.RegularExpressions.Regex.IsMatch(name, "^F664_4_R\d_EXPORT") AndAlso procs.ContainsKey(name) AndAlso procs(name).Table = "" Then Return FiguresNotKept(procs(name))
             If name = "VBK_LIST_TO_CB_S102" Then Return ClosedUksToSend(args)
             ' A VBK logged as sent to the Bank of Russia is stamped with the time it was logged.
@@ -1604,6 +1605,18 @@ Public Class SqlStore
             Select(Function(f) CInt(f.Substring(prefix.Length, 2))).DefaultIfEmpty(0).Max()
         row("ARJ_FILENAME") = prefix & (last + 1).ToString("00")
     End Sub
+
+    ''' <summary>U172_INFO_CHECK_EXIST: RC 1 when the UK @PS_ID of the client @RESIDENT_ID has a 172-У request (a U172_INFO
+    ''' row, made in the UK card), else 0.</summary>
+    Private Function GasRequestExists(args As List(Of SqlArg)) As CallResult
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim requests As Table = Nothing
+        Dim found = tables.TryGetValue("U172_INFO", requests) AndAlso
+            requests.Rows.Any(Function(r) {"RESIDENT_ID", "PS_ID"}.All(Function(k) Normal(Cell(r, k)) = Normal(Cell(passed, k))))
+        Dim res = StatusAnswer(If(found, 1, 0))
+        res.Outputs("RC") = If(found, 1, 0)
+        Return res
+    End Function
 
     ' ---------------------------------------------------------------- archives sent to the Bank of Russia (4498-У)
 

@@ -683,14 +683,20 @@ Public Class Jobs14_FtsTests
         Assert.NotEqual("", Rows(db.ConnectionString(), "PR211_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("ES_ID").ToString() = CStr(esId))("ARJ_ID").ToString())
     End Sub
 
-    ' 14.16 172-У: Формирование архивных файлов: the signed messages of the folder are listed with their signatures;
-    ' a message of a UK the bank does not keep stops the building at the program's own message and nothing is
-    ' registered.
+    ' 14.16 172-У: Формирование архивных файлов: the signed message of a UK with a 172-У request (made in its card) is
+    ' listed with its signature, packed into the day's archive in the archive folder, and the archive is registered.
     <Fact>
-    Public Sub GasArchives_StopAtAnUnknownUk()
+    Public Sub GasArchives_PackTheRequestedUksMessages()
         ReadBCCASSET()
         Dim kaDir = NewFolder("ka172_"), arjDir = NewFolder("arj172_"), protocols = NewFolder("prot_")
-        Dim message = "VBK2406" & (Date.Now.Ticks Mod 9000 + 1000) & "_1000_0000_1_1_1000_0000.xml"
+        Dim tag = (Date.Now.Ticks Mod 9000 + 1000).ToString()
+        Dim client = "ООО «Газ-А " & tag & "»"
+        Dim resident = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", client, "@NAMER_FOR_LIST", client)
+        Dim ps = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", resident, "@N_PS", "2406" & tag & "/1000/0000/1/1")
+        ' The request as the UK card makes it (FrmUK_Contract.12.vb:20).
+        Insert(db.ConnectionString(), "U172_INFO_INSERT", "@NPP", "@RESIDENT_ID", resident, "@PS_ID", ps, "@INFO_DATE", Common.gBaseDate, "@INFO_RESULT", 1)
+        ' The message's name as the program gives it (14.15).
+        Dim message = "VBK2406" & tag & "_1000_0000_1_1_1000_0000.xml"
         File.WriteAllText(Path.Combine(kaDir, message), "<TRANSPORT/>")
         File.WriteAllText(Path.Combine(kaDir, message & "." & [GLOBAL].gExpUKEP), "signature")
         Dim before = Rows(db.ConnectionString(), "U172_ES_SELECT").Rows.Count
@@ -708,9 +714,7 @@ Public Class Jobs14_FtsTests
                     f.btnMakeFile.PerformClick()
                 End Sub)
                 Run(main, "mnu172U_ES_Arj_Click")
-                Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("УКЭП"))
-                Assert.Contains(answers.Texts, Function(t) t.Contains("Не найден УК " & message.Substring(3, 8) & "/1000/0000/1/1"))
-                Assert.Contains(answers.Texts, Function(t) t.Contains("Архивный файл не сформирован."))
+                Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("УКЭП") OrElse t.Contains("Не найден") OrElse t.Contains("не сформирован"))
             End Using
         Finally
             CloseMainWindow()
@@ -718,8 +722,11 @@ Public Class Jobs14_FtsTests
             Common.gPathToES172U_KA_Secret = kept(1)
             Common.gPathProtokol = kept(2)
         End Try
-        Assert.Empty(Directory.GetFiles(arjDir))
-        Assert.Equal(before, Rows(db.ConnectionString(), "U172_ES_SELECT").Rows.Count)
+        Dim archive = Directory.GetFiles(arjDir).Single()
+        Assert.Contains(message, ArjListing(archive))
+        Dim journal = Rows(db.ConnectionString(), "U172_ES_SELECT").Rows
+        Assert.Equal(before + 1, journal.Count)
+        Assert.Equal(Path.GetFileName(archive), CStr(journal(journal.Count - 1)("ARJFILENAME")))
     End Sub
 
     ''' <summary>
