@@ -116,6 +116,7 @@ Public Class SqlStore
             If name = "U172_INFO_CHECK_COMPLIANCE" Then Return GasPaymentCheck(args)
             If name = "U4498_ARHOS_MAKE_ARH_AND_ONE_OS" OrElse name = "U4498_ARHOS_MAKE_PROTOCOL" Then Return ViolationsArchive(name, args)
             If name = "U172_INFO_CHECK_EXIST" Then Return GasRequestExists(args)
+            If name = "P788_QUERY_MAKE" OrElse name = "P788_ES_MAKE" Then Return DtMessage(name, args)
             If Text.RegularExpressions.Regex.IsMatch(name, "^F664_4_R\d_EXPORT") AndAlso procs.ContainsKey(name) AndAlso procs(name).Table = "" Then Return FiguresNotKept(procs(name))
             If name = "VBK_LIST_TO_CB_S102" Then Return ClosedUksToSend(args)
             ' A VBK logged as sent to the Bank of Russia is stamped with the time it was logged.
@@ -1707,6 +1708,48 @@ Public Class SqlStore
                                                       End Select
                                                   End Function).ToArray())
         Next
+        Return res
+    End Function
+
+    ''' <summary>P788_QUERY_MAKE and P788_ES_MAKE (788-П): the ДТ just marked (OPLATA_DT rows of STATUS_DT 1, queried, or 7,
+    ''' message formed) and not yet in a query or message go into a new one (RETURN 20 or 10 when there are none): a
+    ''' P788_QUERY or P788_ES row with the passed values, its next id, the time made and its file's name as the archive
+    ''' builders look for it (UKDT_ or NALKO_, the bank's number, the day and its number of the day, .xml), and a plain
+    ''' document listing the ДТ by their stored columns (the real text is the database's).</summary>
+    Private Function DtMessage(name As String, args As List(Of SqlArg)) As CallResult
+        Dim query = name = "P788_QUERY_MAKE"
+        Dim tableName = If(query, "P788_QUERY", "P788_ES"), key = If(query, "QUERY_ID", "ES_ID"), prefix = If(query, "UKDT_", "NALKO_")
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim made As Table = Nothing, dts As Table = Nothing
+        If Not tables.TryGetValue(tableName, made) Then made = New Table()
+        If Not tables.TryGetValue("OPLATA_DT", dts) Then dts = New Table()
+        Dim chosen = dts.Rows.Where(Function(r) Normal(Cell(r, "STATUS_DT")) = If(query, "1", "7") AndAlso TypeOf Cell(r, key) Is DBNull).ToList()
+        Dim res As CallResult
+        If chosen.Count = 0 Then
+            res = StatusAnswer(If(query, 20, 10))
+            res.Status = If(query, 20, 10)
+            res.Outputs("RC") = res.Status
+            Return res
+        End If
+        Dim row As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+        For Each kv In passed.Where(Function(x) Not IsStatus(x.Key) AndAlso Not x.Key.EndsWith("_XML", StringComparison.OrdinalIgnoreCase) AndAlso Not x.Key.EndsWith("_FILENAME", StringComparison.OrdinalIgnoreCase))
+            row(kv.Key) = kv.Value
+        Next
+        row(key) = NextId(made, key)
+        row("D_CREATE") = Now
+        Dim number = 1 + made.Rows.Where(Function(r) Not TypeOf Cell(r, "D_CREATE") Is DBNull AndAlso TdsType.ToDate(Cell(r, "D_CREATE")).Date = Today).Count()
+        row(If(query, "QUERY_FILENAME", "ES_FILENAME")) = prefix & TdsType.ToText(BankRegNumber(passed("BANK_ID"))).Trim().Replace("/", "_") & "_" & Today.ToString("yyyyMMdd") & "_" & number.ToString("000") & ".xml"
+        Dim document As New XElement(tableName, New XAttribute(key, row(key)))
+        For Each dt In chosen
+            dt(key) = row(key)
+            document.Add(New XElement("OPLATA_DT", dt.Where(Function(kv) Not TypeOf kv.Value Is DBNull).Select(Function(kv) New XAttribute(kv.Key, TdsType.ToText(kv.Value)))))
+        Next
+        AddColumn(dts, key)
+        AddRow(tableName, made, row)
+        res = StatusAnswer(0)
+        res.Outputs("RC") = 0
+        res.Outputs(If(query, "QUERY_FILENAME", "ES_FILENAME")) = row(If(query, "QUERY_FILENAME", "ES_FILENAME"))
+        res.Outputs(If(query, "QUERY_XML", "ES_XML")) = document.ToString()
         Return res
     End Function
 

@@ -215,18 +215,14 @@ Public Class Jobs13_BuildTests
     End Function
 
     ' 13.29 788-П → Формирование запросов информации о ДТ: the client's payment with its ДТ that the list procedure selects is
-    ' chosen; its ДТ is marked as queried and the query the database composes is written under its name, declared
-    ' windows-1251; the performer's details are kept for the next time.
+    ' chosen; its ДТ is marked as queried and goes into the query the database registers, written under its name
+    ' (UKDT_, as the archive builder looks for it), declared windows-1251; the performer's details are kept.
     <Fact>
     Public Sub DtQuery_MarksTheChosenDtAndWritesTheQuery()
         Dim nd = "10702010/" & Format(Common.gBaseDate, "ddMMyy") & "/" & New Random().Next(1000000, 9999999)
         Dim ids = PaymentWithDt(nd)
         Rows(db.ConnectionString(), "P788_INFO_INSERT", "@SELECT_FLAG", False, "@RESIDENT_ID", ids(0), "@OPL_ID", ids(1), "@DT_ID", ids(2), "@ND", nd, "@STATUS_DT", 0, "@NPP", 1)
-        ' What P788_QUERY_MAKE composes from the marked ДТ for this performer.
         Dim bank = "Банк " & Guid.NewGuid().ToString("N").Substring(0, 6)
-        Dim fileName = "ZDT" & New Random().Next(100000, 999999) & ".xml"
-        Rows(db.ConnectionString(), "P788_QUERY_INSERT", "@BANK_NAME", bank, "@QUERY_FILENAME", fileName,
-             "@QUERY_XML", "<Запрос><ДТ РегНомер=""" & nd & """/></Запрос>")
         Dim folder = NewFolder()
         Dim listed As New List(Of String)
         Dim main = MainWindow()
@@ -254,17 +250,20 @@ Public Class Jobs13_BuildTests
             Rows(db.ConnectionString(), "P788_INFO_DELETE", "@DT_ID", ids(2))
         End Try
         Assert.Equal({nd}, listed)
+        Dim fileName = Path.GetFileName(Directory.GetFiles(folder).Single())
+        Assert.Matches("^UKDT_.{26}$", fileName)
+        Assert.Contains(Rows(db.ConnectionString(), "P788_QUERY_SELECT").Rows.Cast(Of DataRow), Function(r) CStr(r("QUERY_FILENAME")) = fileName AndAlso CStr(r("BANK_NAME")) = bank)
         Dim query = XDocument.Load(Path.Combine(folder, fileName))
         Assert.Equal("windows-1251", query.Declaration.Encoding)
-        Assert.Equal(nd, CStr(query.Root.Element("ДТ").Attribute("РегНомер")))
+        Assert.Contains(query.Root.Descendants(), Function(e) CStr(e.Attribute("ND")) = nd)
         Dim marked = Rows(db.ConnectionString(), "OPLATA_DT_SELECT", "@RESIDENT_ID", ids(0), "@OPL_ID", ids(1)).Rows.Cast(Of DataRow).Single()
         Assert.Equal(1, CInt(marked("STATUS_DT")))
         Assert.Equal(bank, INIFILES.GetPrivateIni(Common.gAppName, "1_788P_ZAPROS_NAMEB", Common.gBCCASSETFileName))
     End Sub
 
     ' 13.33 788-П → ФТС → Формирование электронных сообщений с информацией о зачислении: the client's payment the list
-    ' procedure selects is chosen; its ДТ take the «ЭС сформировано» status and the message the database composes is
-    ' written under its name, declared windows-1251.
+    ' procedure selects is chosen; its ДТ take the «ЭС сформировано» status and go into the message the database
+    ' registers, written under its name (NALKO_, as the archive builder looks for it), declared windows-1251.
     <Fact>
     Public Sub CreditingMessage_MarksThePaymentAndWritesTheMessage()
         Dim nd = "10702010/" & Format(Common.gBaseDate, "ddMMyy") & "/" & New Random().Next(1000000, 9999999)
@@ -272,9 +271,6 @@ Public Class Jobs13_BuildTests
         Rows(db.ConnectionString(), "P788_OPLATA_INFO_INSERT", "@SELECT_FLAG", False, "@RESIDENT_ID", ids(0), "@OPL_ID", ids(1), "@NPP", 1,
              "@D_REFER", Common.gBaseDate.Date, "@VALP", "840", "@SUMP", 1500D)
         Dim bank = "Банк " & Guid.NewGuid().ToString("N").Substring(0, 6)
-        Dim fileName = "ZES" & New Random().Next(100000, 999999) & ".xml"
-        Rows(db.ConnectionString(), "P788_ES_INSERT", "@BANK_NAME", bank, "@ES_FILENAME", fileName,
-             "@ES_XML", "<ЭС><Зачисление Сумма=""1500.00""/></ЭС>")
         Dim folder = NewFolder()
         Dim listed As New List(Of Integer)
         Dim main = MainWindow()
@@ -302,9 +298,12 @@ Public Class Jobs13_BuildTests
             Rows(db.ConnectionString(), "P788_OPLATA_INFO_DELETE", "@OPL_ID", ids(1))
         End Try
         Assert.Equal({ids(1)}, listed)
+        Dim fileName = Path.GetFileName(Directory.GetFiles(folder).Single())
+        Assert.Matches("^NALKO_.{26}$", fileName)
+        Assert.Contains(Rows(db.ConnectionString(), "P788_ES_SELECT").Rows.Cast(Of DataRow), Function(r) CStr(r("ES_FILENAME")) = fileName AndAlso CStr(r("BANK_NAME")) = bank)
         Dim message = XDocument.Load(Path.Combine(folder, fileName))
         Assert.Equal("windows-1251", message.Declaration.Encoding)
-        Assert.Equal("1500.00", CStr(message.Root.Element("Зачисление").Attribute("Сумма")))
+        Assert.Contains(message.Root.Descendants(), Function(e) CStr(e.Attribute("ND")) = nd)
         Dim marked = Rows(db.ConnectionString(), "OPLATA_DT_SELECT", "@RESIDENT_ID", ids(0), "@OPL_ID", ids(1)).Rows.Cast(Of DataRow).Single()
         Assert.Equal(7, CInt(marked("STATUS_DT")))
     End Sub
