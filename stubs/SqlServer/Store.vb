@@ -115,6 +115,9 @@ Public Class SqlStore
             If name = "GTD_INSERT" Then Return GtdInsert(args)
             If name = "U172_INFO_CHECK_COMPLIANCE" Then Return GasPaymentCheck(args)
             If name.EndsWith("_LOG_USERS_SELECT") Then Return LogUsers(name.Substring(0, name.Length - "_USERS_SELECT".Length), args)
+            If name = "U4498_ARHOS_MAKE_ARH_AND_ONE_OS" OrElse name = "U4498_ARHOS_MAKE_PROTOCOL" Then Return ViolationsArchive(name, args)
+            If name = "U172_INFO_CHECK_EXIST" Then Return GasRequestExists(args)
+            If name = "P788_QUERY_MAKE" OrElse name = "P788_ES_MAKE" Then Return DtMessage(name, args)
             If Text.RegularExpressions.Regex.IsMatch(name, "^F664_4_R\d_EXPORT") AndAlso procs.ContainsKey(name) AndAlso procs(name).Table = "" Then Return FiguresNotKept(procs(name))
             If name = "VBK_LIST_TO_CB_S102" Then Return ClosedUksToSend(args)
             ' A VBK logged as sent to the Bank of Russia is stamped with the time it was logged.
@@ -218,6 +221,7 @@ Public Class SqlStore
                         current("ES_NO_FOR_DAY") = 1 + t.Rows.Where(Function(r) Not TypeOf Cell(r, "ES_D_CREATE") Is DBNull AndAlso TdsType.ToDate(Cell(r, "ES_D_CREATE")).Date = day).Count()
                     End If
                     If name = "DOGOVOR_INSERT" Then newKey = ContractVersion(t, current)
+                    If name = "PR211_ARJ_INSERT" Then FnsArchiveName(t, current, passed)
                     AddRow(tableName, t, current)
                     If name = "UK_INSERT" AndAlso passed.ContainsKey("D_OFORM_PEREVOD") Then CurrentRegistration(current, passed)
                     ' An earlier record (UK_PEREVOD_INSERT) goes before the UK's current one, which stays its last.
@@ -1616,6 +1620,165 @@ Public Class SqlStore
             If version IsNot Nothing Then Return Cell(version, column)
         End If
         Return Answer(column, Nothing, Nothing, Nothing, NoArgs)
+    End Function
+
+    ''' <summary>PR211_ARJ_INSERT: the archive of 211-П queries is named by the name the form proposes (@FILENAME: Z, the
+    ''' bank's BIK part and the day) and its number of the day in two digits, one more than that of the day's last archive
+    ''' of the same name (the journal's details read the number back there).</summary>
+    Private Shared Sub FnsArchiveName(t As Table, row As Dictionary(Of String, Object), passed As Dictionary(Of String, Object))
+        If Not passed.ContainsKey("FILENAME") OrElse TypeOf passed("FILENAME") Is DBNull Then Return
+        Dim prefix = TdsType.ToText(passed("FILENAME")).Trim()
+        Dim n As Integer
+        Dim last = t.Rows.Select(Function(r) TdsType.ToText(Cell(r, "ARJ_FILENAME"))).
+            Where(Function(f) f.StartsWith(prefix, StringComparison.OrdinalIgnoreCase) AndAlso f.Length >= prefix.Length + 2 AndAlso Integer.TryParse(f.Substring(prefix.Length, 2), n)).
+            Select(Function(f) CInt(f.Substring(prefix.Length, 2))).DefaultIfEmpty(0).Max()
+        row("ARJ_FILENAME") = prefix & (last + 1).ToString("00")
+    End Sub
+
+    ''' <summary>U172_INFO_CHECK_EXIST: RC 1 when the UK @PS_ID of the client @RESIDENT_ID has a 172-У request (a U172_INFO
+    ''' row, made in the UK card), else 0.</summary>
+    Private Function GasRequestExists(args As List(Of SqlArg)) As CallResult
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim requests As Table = Nothing
+        Dim found = tables.TryGetValue("U172_INFO", requests) AndAlso
+            requests.Rows.Any(Function(r) {"RESIDENT_ID", "PS_ID"}.All(Function(k) Normal(Cell(r, k)) = Normal(Cell(passed, k))))
+        Dim res = StatusAnswer(If(found, 1, 0))
+        res.Outputs("RC") = If(found, 1, 0)
+        Return res
+    End Function
+
+    ' ---------------------------------------------------------------- archives sent to the Bank of Russia (4498-У)
+
+    ''' <summary>U4498_ARHOS_MAKE_ARH_AND_ONE_OS: the violations of the passed period (@YEAR, @MONTH, @DECADE) not yet in an
+    ''' archive go into a new one (RETURN 10 when there are none, 20 past 999 archives of the day @DATE_F): a U4498_ARHOS row
+    ''' with the passed values, the next ARJ_ID, the next NUM_ARJ of the day, the archive's name as the form shows it
+    ''' (ARHOS, period, bank's number, day, number), the message's name (the archive's, .xml) and a plain message listing
+    ''' the violations by their stored columns (the real message's text is the database's). U4498_ARHOS_MAKE_PROTOCOL:
+    ''' the archive @ARJ_ID with its creation time, performer and the period's counts, and its violations with the client,
+    ''' UK and norm joined.</summary>
+    Private Function ViolationsArchive(name As String, args As List(Of SqlArg)) As CallResult
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim archives As Table = Nothing, violations As Table = Nothing
+        If Not tables.TryGetValue("U4498_ARHOS", archives) Then archives = New Table()
+        If Not tables.TryGetValue("VIOLATIONS", violations) Then violations = New Table()
+        Dim number = Function(v As Object) If(TypeOf v Is DBNull OrElse v Is Nothing, -1, CInt(Amount(v)))
+        Dim inPeriod = Function(r As Dictionary(Of String, Object), a As Dictionary(Of String, Object)) _
+            {"YEAR", "MONTH", "DECADE"}.All(Function(k) number(Cell(r, k)) = number(Cell(a, k))) AndAlso Normal(Cell(r, "BANK_ID")) = Normal(Cell(a, "BANK_ID"))
+        Dim res As CallResult
+        If name = "U4498_ARHOS_MAKE_ARH_AND_ONE_OS" Then
+            Dim chosen = violations.Rows.Where(Function(r) inPeriod(r, passed) AndAlso TypeOf Cell(r, "ARJ_ID") Is DBNull).ToList()
+            Dim day = TdsType.ToDate(passed("DATE_F")).Date
+            Dim numArj = 1 + archives.Rows.Where(Function(r) Not TypeOf Cell(r, "DATE_F") Is DBNull AndAlso TdsType.ToDate(Cell(r, "DATE_F")).Date = day).
+                                          Select(Function(r) number(Cell(r, "NUM_ARJ"))).DefaultIfEmpty(0).Max()
+            If chosen.Count = 0 OrElse numArj > 999 Then
+                res = StatusAnswer(If(chosen.Count = 0, 10, 20))
+                res.Status = If(chosen.Count = 0, 10, 20)
+                Return res
+            End If
+            Dim row As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+            For Each kv In passed.Where(Function(x) Not IsStatus(x.Key) AndAlso Not {"ARJ_ID", "NUM_ARJ", "ARJ_FILENAME", "OS_FILENAME", "OS_XML"}.Contains(x.Key.ToUpperInvariant()))
+                row(kv.Key) = kv.Value
+            Next
+            For Each k In {"YEAR", "MONTH", "DECADE"}
+                row(k) = number(passed(k))
+            Next
+            row("ARJ_ID") = NextId(archives, "ARJ_ID")
+            row("NUM_ARJ") = numArj
+            row("ARJ_D_CREATE") = Now
+            row("FIO") = String.Join(" ", {"FIO_F", "FIO_I", "FIO_O"}.Select(Function(k) TdsType.ToText(Cell(passed, k)).Trim()).Where(Function(x) x <> ""))
+            Dim stem = "ARHOS" & CInt(row("YEAR")).ToString("0000").Substring(2) & CInt(row("MONTH")).ToString("00") & "0" & CInt(row("DECADE")) & "_" &
+                       TdsType.ToText(BankRegNumber(passed("BANK_ID"))).Trim().Replace("/", "_") & "_" & day.ToString("yyyyMMdd") & "_" & numArj.ToString("000")
+            row("ARJ_FILENAME") = stem & ".arj"
+            row("OS_FILENAME") = stem & ".xml"
+            row("COUNT_V_ALL") = chosen.Count
+            Dim message As New XElement("U4498_ARHOS", New XAttribute("ARJ_ID", row("ARJ_ID")), New XAttribute("NUM_ARJ", numArj))
+            For Each v In chosen
+                v("ARJ_ID") = row("ARJ_ID")
+                message.Add(New XElement("VIOLATIONS", v.Where(Function(kv) Not TypeOf kv.Value Is DBNull AndAlso Not IsStatus(kv.Key)).Select(Function(kv) New XAttribute(kv.Key, TdsType.ToText(kv.Value)))))
+            Next
+            AddColumn(violations, "ARJ_ID")
+            AddRow("U4498_ARHOS", archives, row)
+            res = StatusAnswer(0)
+            For Each k In {"ARJ_ID", "NUM_ARJ", "ARJ_FILENAME", "OS_FILENAME"}
+                res.Outputs(k) = row(k)
+            Next
+            res.Outputs("OS_XML") = message.ToString()
+            Return res
+        End If
+        Dim archive = archives.Rows.FirstOrDefault(Function(r) Normal(Cell(r, "ARJ_ID")) = Normal(Cell(passed, "ARJ_ID")))
+        res = New CallResult()
+        Dim head As New ResultSet(), listed As New ResultSet()
+        head.Columns.AddRange(procs(name).Sets(0))
+        listed.Columns.AddRange(procs(name).Sets(1))
+        res.Sets.Add(head) : res.Sets.Add(listed)
+        If archive Is Nothing Then Return res
+        Dim period = violations.Rows.Where(Function(r) inPeriod(r, archive)).ToList()
+        Dim asDate = Function(v As Object) If(TypeOf v Is DBNull, v, CObj(TdsType.ToDate(v)))
+        head.Rows.Add(head.Columns.Select(Function(c)
+                                              Select Case c
+                                                  Case "VIOLATION_TOTAL_COUNT" : Return CObj(period.Count)
+                                                  Case "VIOLATION_ARH_COUNT" : Return CObj(period.Where(Function(r) Normal(Cell(r, "ARJ_ID")) = Normal(archive("ARJ_ID"))).Count())
+                                                  Case "VIOLATION_BEFORE_COUNT" : Return CObj(period.Where(Function(r) Not TypeOf Cell(r, "ARJ_ID") Is DBNull AndAlso Normal(Cell(r, "ARJ_ID")) <> Normal(archive("ARJ_ID"))).Count())
+                                                  Case Else : Return Cell(archive, c)
+                                              End Select
+                                          End Function).ToArray())
+        For Each v In period.Where(Function(r) Normal(Cell(r, "ARJ_ID")) = Normal(archive("ARJ_ID")))
+            Dim uk = Cell(v, "PS_ID")
+            listed.Rows.Add(listed.Columns.Select(Function(c)
+                                                      Select Case c
+                                                          Case "NAMER" : Return Lookup("RESIDENTS", "RESIDENT_ID", Cell(v, "RESIDENT_ID"), "NAMER")
+                                                          Case "NPA" : Return Lookup("TYPES_VIOLATIONS", "VIOLATION_TYPE", Cell(v, "VIOLATION_TYPE"), "NAME_REGULATORY_ACT")
+                                                          Case "N_PS" : Return Lookup("PS", "PS_ID", uk, "N_PS")
+                                                          Case "D_PS" : Return asDate(Lookup("PS", "PS_ID", uk, "D_PS"))
+                                                          Case "DATE_VIOLATION", "D_PRED", "D_KONTR" : Return asDate(Cell(v, c))
+                                                          Case "SUM_VIOLATION" : Return If(TypeOf Cell(v, c) Is DBNull, Cell(v, c), CObj(Amount(Cell(v, c))))
+                                                          Case Else : Return Cell(v, c)
+                                                      End Select
+                                                  End Function).ToArray())
+        Next
+        Return res
+    End Function
+
+    ''' <summary>P788_QUERY_MAKE and P788_ES_MAKE (788-П): the ДТ just marked (OPLATA_DT rows of STATUS_DT 1, queried, or 7,
+    ''' message formed) and not yet in a query or message go into a new one (RETURN 20 or 10 when there are none): a
+    ''' P788_QUERY or P788_ES row with the passed values, its next id, the time made and its file's name as the archive
+    ''' builders look for it (UKDT_ or NALKO_, the bank's number, the day and its number of the day, .xml), and a plain
+    ''' document listing the ДТ by their stored columns (the real text is the database's).</summary>
+    Private Function DtMessage(name As String, args As List(Of SqlArg)) As CallResult
+        Dim query = name = "P788_QUERY_MAKE"
+        Dim tableName = If(query, "P788_QUERY", "P788_ES"), key = If(query, "QUERY_ID", "ES_ID"), prefix = If(query, "UKDT_", "NALKO_")
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim made As Table = Nothing, dts As Table = Nothing
+        If Not tables.TryGetValue(tableName, made) Then made = New Table()
+        If Not tables.TryGetValue("OPLATA_DT", dts) Then dts = New Table()
+        Dim chosen = dts.Rows.Where(Function(r) Normal(Cell(r, "STATUS_DT")) = If(query, "1", "7") AndAlso TypeOf Cell(r, key) Is DBNull).ToList()
+        Dim res As CallResult
+        If chosen.Count = 0 Then
+            res = StatusAnswer(If(query, 20, 10))
+            res.Status = If(query, 20, 10)
+            res.Outputs("RC") = res.Status
+            Return res
+        End If
+        Dim row As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+        For Each kv In passed.Where(Function(x) Not IsStatus(x.Key) AndAlso Not x.Key.EndsWith("_XML", StringComparison.OrdinalIgnoreCase) AndAlso Not x.Key.EndsWith("_FILENAME", StringComparison.OrdinalIgnoreCase))
+            row(kv.Key) = kv.Value
+        Next
+        row(key) = NextId(made, key)
+        row("D_CREATE") = Now
+        Dim number = 1 + made.Rows.Where(Function(r) Not TypeOf Cell(r, "D_CREATE") Is DBNull AndAlso TdsType.ToDate(Cell(r, "D_CREATE")).Date = Today).Count()
+        row(If(query, "QUERY_FILENAME", "ES_FILENAME")) = prefix & TdsType.ToText(BankRegNumber(passed("BANK_ID"))).Trim().Replace("/", "_") & "_" & Today.ToString("yyyyMMdd") & "_" & number.ToString("000") & ".xml"
+        Dim document As New XElement(tableName, New XAttribute(key, row(key)))
+        For Each dt In chosen
+            dt(key) = row(key)
+            document.Add(New XElement("OPLATA_DT", dt.Where(Function(kv) Not TypeOf kv.Value Is DBNull).Select(Function(kv) New XAttribute(kv.Key, TdsType.ToText(kv.Value)))))
+        Next
+        AddColumn(dts, key)
+        AddRow(tableName, made, row)
+        res = StatusAnswer(0)
+        res.Outputs("RC") = 0
+        res.Outputs(If(query, "QUERY_FILENAME", "ES_FILENAME")) = row(If(query, "QUERY_FILENAME", "ES_FILENAME"))
+        res.Outputs(If(query, "QUERY_XML", "ES_XML")) = document.ToString()
+        Return res
     End Function
 
     ' ---------------------------------------------------------------- scalar functions (notes/db.md §1.2, §6)
