@@ -114,6 +114,7 @@ Public Class SqlStore
             If name = "XML_VBK_CONTRACT_IMPORT" OrElse name = "XML_VBK_CREDIT_IMPORT" Then Return ImportVbk(args)
             If name = "GTD_INSERT" Then Return GtdInsert(args)
             If name = "U172_INFO_CHECK_COMPLIANCE" Then Return GasPaymentCheck(args)
+            If name = "PS_LIST_SALDO" Then Return SaldoList(args)
             If name.EndsWith("_LOG_USERS_SELECT") Then Return LogUsers(name.Substring(0, name.Length - "_USERS_SELECT".Length), args)
             If name = "U4498_ARHOS_MAKE_ARH_AND_ONE_OS" OrElse name = "U4498_ARHOS_MAKE_PROTOCOL" Then Return ViolationsArchive(name, args)
             If name = "U172_INFO_CHECK_EXIST" Then Return GasRequestExists(args)
@@ -1320,6 +1321,30 @@ Public Class SqlStore
             Return res
         End If
         Return Nothing
+    End Function
+
+    ''' <summary>PS_LIST_SALDO: the bank's UK of the clients the user marked for the saldo report (TUNER_REPORTS, report
+    ''' PS_SALDO, as its form saves them), of the currency @KVALK when given, with the client's name; the settlement sums
+    ''' (SUM_*) are the database's own figures and stay NULL.</summary>
+    Private Function SaldoList(args As List(Of SqlArg)) As CallResult
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim uk As Table = Nothing, marks As Table = Nothing, clients As Table = Nothing
+        If Not tables.TryGetValue("PS", uk) Then uk = New Table()
+        If Not tables.TryGetValue("TUNER_REPORTS", marks) Then marks = New Table()
+        tables.TryGetValue("RESIDENTS", clients)
+        Dim bank = Normal(passed("BANK_ID"))
+        Dim marked = marks.Rows.Where(Function(m) Normal(Cell(m, "REPORT_NAME")) = "PS_SALDO" AndAlso Normal(Cell(m, "BANK_ID")) = bank AndAlso
+                                          (Not passed.ContainsKey("UID") OrElse Normal(Cell(m, "UID")) = Normal(passed("UID")))).Select(Function(m) Normal(Cell(m, "RESIDENT_ID"))).ToList()
+        Dim res As New CallResult()
+        Dim rs As New ResultSet()
+        rs.Columns.AddRange(procs("PS_LIST_SALDO").Sets(0))
+        For Each r In uk.Rows.Where(Function(x) (TypeOf Cell(x, "BANK_ID") Is DBNull OrElse Normal(Cell(x, "BANK_ID")) = bank) AndAlso marked.Contains(Normal(Cell(x, "RESIDENT_ID"))) AndAlso
+                                        (Not passed.ContainsKey("KVALK") OrElse Normal(Value(x, "KVALK")) = Normal(passed("KVALK"))))
+            Dim client = If(clients Is Nothing, Nothing, clients.Rows.FirstOrDefault(Function(c) Normal(Cell(c, "RESIDENT_ID")) = Normal(Cell(r, "RESIDENT_ID"))))
+            rs.Rows.Add(rs.Columns.Select(Function(c) If(c.StartsWith("SUM_"), DBNull.Value, If(c = "NAMER" AndAlso client IsNot Nothing, Cell(client, c), Value(r, c)))).ToArray())
+        Next
+        res.Sets.Add(rs)
+        Return res
     End Function
 
     ''' <summary>*_LOG_USERS_SELECT (the journals of letters and notices made): the users who made the bank's records of the

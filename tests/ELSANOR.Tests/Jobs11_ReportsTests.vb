@@ -227,6 +227,31 @@ Public Class Jobs11_ReportsTests
         Assert.Contains("PS_LIST_SALDO", text)
     End Sub
 
+    ' 11.32 Settlement saldo by registered contracts to Excel: the UK of the client ticked are laid out in the workbook,
+    ' those of a client not ticked are not.
+    <Fact>
+    Public Sub SaldoByUK_ListsTheTickedClientsUKInExcel()
+        Dim tag = Guid.NewGuid().ToString("N").Substring(0, 4)
+        Dim ticked = SavedClient("ООО «Сальдо " & tag & "»"), other = SavedClient("ООО «Без сальдо " & tag & "»")
+        Insert("UK_INSERT", "@PS_ID", "@RESIDENT_ID", ticked, "@N_PS", "2503" & tag.GetHashCode().ToString("0000").Substring(0, 4) & "/1000/0000/1/1", "@D_PS", #3/1/2025#, "@NAMER", "ООО «Сальдо " & tag & "»")
+        Insert("UK_INSERT", "@PS_ID", "@RESIDENT_ID", other, "@N_PS", "2503" & tag.GetHashCode().ToString("0000").Substring(0, 4) & "/1000/0000/1/2", "@D_PS", #3/1/2025#, "@NAMER", "ООО «Без сальдо " & tag & "»")
+        Dim before = Directory.GetFiles(Path.GetTempPath(), "Книга*.xlsx").ToList()
+        Dim form As New FrmPS_SALDO()
+        Run(form, Sub()
+                      Dim list = Field(Of CheckedListBox)(form, "chkListResidents")
+                      list.SetItemChecked(list.Items.Cast(Of Object).ToList().FindIndex(Function(x) x.ToString().Contains("ООО «Сальдо " & tag & "»")), True)
+                      Field(Of RadioButton)(form, "rbtnPrintExcel").Checked = True
+                  End Sub, "btnPrint_Click")
+        Dim cells = Directory.GetFiles(Path.GetTempPath(), "Книга*.xlsx").Except(before).SelectMany(
+            Function(f)
+                Using book As New ClosedXML.Excel.XLWorkbook(f)
+                    Return book.Worksheet(1).CellsUsed().Select(Function(c) c.GetString()).ToList()
+                End Using
+            End Function).ToList()
+        Assert.Contains(cells, Function(c) c.EndsWith("/1000/0000/1/1") AndAlso c.StartsWith("2503"))
+        Assert.DoesNotContain(cells, Function(c) c.StartsWith("2503") AndAlso c.EndsWith("/1000/0000/1/2"))
+    End Sub
+
     ' 11.34 Principal debt by registered credit agreements.
     <Fact>
     Public Sub DebtByUK_ShowsTheReport()
