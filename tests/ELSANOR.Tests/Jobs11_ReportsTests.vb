@@ -337,16 +337,29 @@ Public Class Jobs11_ReportsTests
         Assert.Contains("EXP-77", text)
     End Sub
 
-    ' 11.30 Electronic messages with DT received from FTS: the bank's DT fill the list.
+    ' 11.30 Electronic messages with DT received from FTS: the bank's DT fill the list, which goes to Excel with the DT's
+    ' UK number.
     <Fact>
     Public Sub DTFromFTS_ListsTheDeclarations()
         SavedClient("ООО «ФТС»")
-        Saved("GTD_INSERT", "@GTD_ID", "2", "@ND", "10702010/050524/0000555", "@N_PC", "", "@UID", BCCAS.Current.User.UID, "@RESIDENT_ID", 0, "@PS_ID", 0, "@RC", 0)
+        Saved("GTD_INSERT", "@GTD_ID", "2", "@ND", "10702010/050524/0000555", "@N_PC", "24050555/1000/0000/1/1", "@UID", BCCAS.Current.User.UID, "@RESIDENT_ID", 0, "@PS_ID", 0, "@RC", 0)
+        Dim before = Directory.GetFiles(Path.GetTempPath(), "Книга*.xlsx").ToList()
         Dim form As New FrmDT_LOAD_REPORT()
         Run(form, Sub()
                   End Sub, "btnPrint_Click")
         Dim rows = DirectCast(ListBindingHelper.GetList(Field(Of DataGridView)(form, "gridDT").DataSource), IList)
         Assert.Contains("10702010/050524/0000555", rows.Cast(Of DataRowView).Select(Function(r) r("ND").ToString()))
+        Dim excel As New FrmDT_LOAD_REPORT()
+        Run(excel, Sub()
+                   End Sub, "btnExcel_Click")
+        Dim cells = Directory.GetFiles(Path.GetTempPath(), "Книга*.xlsx").Except(before).SelectMany(
+            Function(f)
+                Using book As New ClosedXML.Excel.XLWorkbook(f)
+                    Return book.Worksheet(1).CellsUsed().Select(Function(c) c.GetString()).ToList()
+                End Using
+            End Function).ToList()
+        Assert.Contains("10702010/050524/0000555", cells)
+        Assert.Contains("24050555/1000/0000/1/1", cells)
     End Sub
 
     ' 11.19 List of payments: the client's payments reach the report.
