@@ -115,6 +115,7 @@ Public Class SqlStore
             If name = "GTD_INSERT" Then Return GtdInsert(args)
             If name = "U172_INFO_CHECK_COMPLIANCE" Then Return GasPaymentCheck(args)
             If name = "PS_LIST_SALDO" Then Return SaldoList(args)
+            If name = "GTD_KVIT_SELECT" Then Return FtsReceipts(args)
             If name.EndsWith("_LOG_USERS_SELECT") Then Return LogUsers(name.Substring(0, name.Length - "_USERS_SELECT".Length), args)
             If name = "U4498_ARHOS_MAKE_ARH_AND_ONE_OS" OrElse name = "U4498_ARHOS_MAKE_PROTOCOL" Then Return ViolationsArchive(name, args)
             If name = "U172_INFO_CHECK_EXIST" Then Return GasRequestExists(args)
@@ -1321,6 +1322,22 @@ Public Class SqlStore
             Return res
         End If
         Return Nothing
+    End Function
+
+    ''' <summary>GTD_KVIT_SELECT: the receipts made for the DT messages received from the FTS, that is the bank's received
+    ''' messages (GTD_ARJ_FTS_DETAILS) with a receipt stored (KVIT_FILENAME, the file KVIT answered as KVIT_FILE).</summary>
+    Private Function FtsReceipts(args As List(Of SqlArg)) As CallResult
+        Dim bank = Normal(args.First(Function(a) a.Name.Equals("BANK_ID", StringComparison.OrdinalIgnoreCase)).Value)
+        Dim received As Table = Nothing
+        If Not tables.TryGetValue("GTD_ARJ_FTS_DETAILS", received) Then received = New Table()
+        Dim res As New CallResult()
+        Dim rs As New ResultSet()
+        rs.Columns.AddRange(procs("GTD_KVIT_SELECT").Sets(0))
+        For Each r In received.Rows.Where(Function(x) Normal(Cell(x, "BANK_ID")) = bank AndAlso TdsType.ToText(Cell(x, "KVIT_FILENAME")).Trim() <> "")
+            rs.Rows.Add(rs.Columns.Select(Function(c) If(c = "KVIT_FILE", Cell(r, "KVIT"), Cell(r, c))).ToArray())
+        Next
+        res.Sets.Add(rs)
+        Return res
     End Function
 
     ''' <summary>PS_LIST_SALDO: the bank's UK of the clients the user marked for the saldo report (TUNER_REPORTS, report

@@ -47,15 +47,11 @@ Public Class Jobs13_ExchangeTests
         ReadBCCASSET()
         Dim name = "KVIT_" & Guid.NewGuid().ToString("N").Substring(0, 8) & ".xml"
         Dim body = Text.Encoding.GetEncoding(1251).GetBytes("<?xml version=""1.0"" encoding=""windows-1251""?><Квитанция/>")
-        Using con As New SqlClient.SqlConnection(db.ConnectionString())
-            con.Open()
-            Dim cmd As New SqlClient.SqlCommand("GTD_KVIT_INSERT", con) With {.CommandType = CommandType.StoredProcedure}
-            cmd.Parameters.AddWithValue("@BANK_ID", 1)
-            cmd.Parameters.AddWithValue("@NFILE_ESDT", "ESDT_" & name)
-            cmd.Parameters.AddWithValue("@KVIT_FILENAME", name)
-            cmd.Parameters.AddWithValue("@KVIT_FILE", body)
-            cmd.ExecuteNonQuery()
-        End Using
+        ' A DT message received from the FTS and its receipt, as the reception (14.1, FrmGTD_ES) stores them.
+        Dim received = Insert(db.ConnectionString(), "GTD_ARJ_FTS_DETAILS_INSERT", "@GTD_ARJ_FTS_DETAILS_ID", "@NFILE_ESDT", "ESDT_" & name,
+                              "@N_ESDT", "1", "@D_ESDT", Date.Today, "@REZ_ESDT", "1", "@UID", BCCAS.Current.User.UID)
+        Rows(db.ConnectionString(), "GTD_ARJ_FTS_DETAILS_UPDATE", "@GTD_ARJ_FTS_DETAILS_ID", received, "@KVIT_FILEPATH", Path.Combine(Path.GetTempPath(), name),
+             "@KVIT_FILENAME", name, "@KVIT", body)
         Dim outDir = Path.Combine(Path.GetTempPath(), "kvit_" & Guid.NewGuid().ToString("N"))
         Dim protocols = Path.Combine(Path.GetTempPath(), "prot_" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(protocols)
