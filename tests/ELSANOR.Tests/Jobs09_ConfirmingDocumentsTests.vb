@@ -38,7 +38,7 @@ Public Class Jobs09_ConfirmingDocumentsTests
             ' The list's filters, one after the other: 181-И, then all again.
             For Each item In {frm.menuFilter181, frm.menuFilterAll}
                 DocumentJobs.Handler(frm, "SPDContextMenuFilter_ItemClicked", frm.SPDContextMenuFilter, New ToolStripItemClickedEventArgs(item))
-                Assert.Equal({5}, Listed(frm.GridSPD, "SPR_ID"))
+                Assert.Equal({CInt(jobs.Rows("SPR_CONFIRM_SELECT_BY_ID", "@PD_ID", a).Rows(0)("SPR_ID"))}, Listed(frm.GridSPD, "SPR_ID"))
             Next
             Assert.Equal({a}, Listed(frm.GridPD, "PD_ID"))
         End Using
