@@ -261,6 +261,89 @@ Public Class Jobs13_BuildTests
         Assert.Equal(bank, INIFILES.GetPrivateIni(Common.gAppName, "1_788P_ZAPROS_NAMEB", Common.gBCCASSETFileName))
     End Sub
 
+    ' 13.30 788-П → Формирование архивных файлов с запросами информации о ДТ: the signed query of the folder, named as the
+    ' database names it (13.29), is listed, packed into the day's archive in the archive folder and registered with it;
+    ' the protocol opens in notepad.
+    <Fact>
+    Public Sub DtQueryArchive_PacksTheSignedQueries()
+        ReadBCCASSET()
+        Dim signed = NewFolder(), archives = NewFolder(), protocols = NewFolder()
+        Dim query = "UKDT_" & Common.gBankRegNumber.Replace("/", "_") & "_" & Format(Date.Today, "yyyyMMdd") & "_" & New Random().Next(100, 999) & ".xml"
+        File.WriteAllText(Path.Combine(signed, query), "<P788_QUERY/>", Text.Encoding.GetEncoding(1251))
+        Dim before = Rows(db.ConnectionString(), "P788_QUERY_ARJ_SELECT").Rows.Count
+        Dim notepads = Running("notepad.exe")
+        Dim main = MainWindow()
+        Dim kept = {Common.gPathToZAPROS788P_KA_Secret, Common.gPathToZAPROS788P_ARJ, Common.gPathProtokol, gPathTemp}
+        Common.gPathToZAPROS788P_KA_Secret = signed
+        Common.gPathToZAPROS788P_ARJ = archives
+        Common.gPathProtokol = protocols
+        gPathTemp = NewFolder()
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm788P_ZAPROS_ARJ)(
+                Sub(f)
+                    f.btnSelectAll.PerformClick()
+                    f.btnMakeFile.PerformClick()
+                End Sub)
+                Run(main, "mnu788P_Zapros_Arj_Click")
+                Assert.True(answers.Texts.Any(Function(t) t.Contains("успешно сформирован")), String.Join(" | ", answers.Texts))
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathToZAPROS788P_KA_Secret = kept(0)
+            Common.gPathToZAPROS788P_ARJ = kept(1)
+            Common.gPathProtokol = kept(2)
+            gPathTemp = kept(3)
+        End Try
+        Dim archive = Directory.GetFiles(archives).Single()
+        Assert.Contains(query, ArjListing(archive))
+        Dim journal = Rows(db.ConnectionString(), "P788_QUERY_ARJ_SELECT").Rows
+        Assert.Equal(before + 1, journal.Count)
+        Assert.Equal(Path.GetFileName(archive), CStr(journal(journal.Count - 1)("ARJ_FILENAME")))
+        Assert.EndsWith(".txt", Started("notepad.exe", notepads).Single())
+    End Sub
+
+    ' 13.34 788-П → ФТС → Формирование архивных файлов с электронными сообщениями: the signed message of the folder, named
+    ' as the database names it (13.33), is listed, packed into the day's archive in the archive folder and registered
+    ' with it; the protocol opens in notepad.
+    <Fact>
+    Public Sub CreditingArchive_PacksTheSignedMessages()
+        ReadBCCASSET()
+        Dim signed = NewFolder(), archives = NewFolder(), protocols = NewFolder()
+        Dim message = "NALKO_" & Common.gBankRegNumber.Replace("/", "_") & "_" & Format(Date.Today, "yyyyMMdd") & "_" & New Random().Next(100, 999) & ".xml"
+        File.WriteAllText(Path.Combine(signed, message), "<P788_ES/>", Text.Encoding.GetEncoding(1251))
+        File.WriteAllText(Path.Combine(signed, message & "." & [GLOBAL].gExpUKEP), "signature")
+        Dim before = Rows(db.ConnectionString(), "P788_ES_ARJ_SELECT").Rows.Count
+        Dim notepads = Running("notepad.exe")
+        Dim main = MainWindow()
+        Dim kept = {Common.gPathToES788P_KA_Secret, Common.gPathToES788P_ARJ, Common.gPathProtokol, gPathTemp}
+        Common.gPathToES788P_KA_Secret = signed
+        Common.gPathToES788P_ARJ = archives
+        Common.gPathProtokol = protocols
+        gPathTemp = NewFolder()
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm788P_ES_ARJ)(
+                Sub(f)
+                    f.btnSelectAll.PerformClick()
+                    f.btnMakeFile.PerformClick()
+                End Sub)
+                Run(main, "mnu788P_ES_Arj_Click")
+                Assert.True(answers.Texts.Any(Function(t) t.Contains("успешно сформирован")), String.Join(" | ", answers.Texts))
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathToES788P_KA_Secret = kept(0)
+            Common.gPathToES788P_ARJ = kept(1)
+            Common.gPathProtokol = kept(2)
+            gPathTemp = kept(3)
+        End Try
+        Dim archive = Directory.GetFiles(archives).Single()
+        Assert.Contains(message, ArjListing(archive))
+        Dim journal = Rows(db.ConnectionString(), "P788_ES_ARJ_SELECT").Rows
+        Assert.Equal(before + 1, journal.Count)
+        Assert.Equal(Path.GetFileName(archive), CStr(journal(journal.Count - 1)("ARJ_FILENAME")))
+        Assert.EndsWith(".txt", Started("notepad.exe", notepads).Single())
+    End Sub
+
     ' 13.33 788-П → ФТС → Формирование электронных сообщений с информацией о зачислении: the client's payment the list
     ' procedure selects is chosen; its ДТ take the «ЭС сформировано» status and go into the message the database
     ' registers, written under its name (NALKO_, as the archive builder looks for it), declared windows-1251.
