@@ -98,7 +98,7 @@ Public Class SqlStore
             ' THIRD_PARTY_LOCK closes or opens a third party for editing as the *_CLOSE_OPEN procedures do (@PR_CLOSE).
             If name = "THIRD_PARTY_LOCK" Then name = "THIRD_PARTY_CLOSE_OPEN"
             If name = "RESIDENTS_MOVE" OrElse name = "PS_MOVE" OrElse name = "DOGOVOR_MOVE" Then Return MoveToClient(args)
-            If name = "EXPORT_TO_SELNEZO" OrElse name.EndsWith("_CHECK_BEFORE_EXPORT_TO_SELNEZO") Then Return ExportToClient(name, args)
+            If name = "EXPORT_TO_SELNEZO" OrElse name = "EXPORT_TO_SELNEZO_BY_PART" OrElse name.EndsWith("_CHECK_BEFORE_EXPORT_TO_SELNEZO") Then Return ExportToClient(name, args)
             If CallFunction(name, args, res) Then Return res
             If name = "DOCUMENTS_CLOSE_OPEN" Then Return CloseOpenDocuments(args)
             If name.EndsWith("_SAVE_VALUE") Then Return SaveValue(name.Substring(0, name.Length - "_SAVE_VALUE".Length), args)
@@ -114,6 +114,7 @@ Public Class SqlStore
             If name = "XML_VBK_CONTRACT_IMPORT" OrElse name = "XML_VBK_CREDIT_IMPORT" Then Return ImportVbk(args)
             If name = "GTD_INSERT" Then Return GtdInsert(args)
             If name = "U172_INFO_CHECK_COMPLIANCE" Then Return GasPaymentCheck(args)
+            If name.EndsWith("_LOG_USERS_SELECT") Then Return LogUsers(name.Substring(0, name.Length - "_USERS_SELECT".Length), args)
             If name = "U4498_ARHOS_MAKE_ARH_AND_ONE_OS" OrElse name = "U4498_ARHOS_MAKE_PROTOCOL" Then Return ViolationsArchive(name, args)
             If name = "U172_INFO_CHECK_EXIST" Then Return GasRequestExists(args)
             If name = "P788_QUERY_MAKE" OrElse name = "P788_ES_MAKE" Then Return DtMessage(name, args)
@@ -765,7 +766,7 @@ Public Class SqlStore
         "PS_MOD_DELETED", "PS_PEREVOD_DELETED", "OPLATA_VBK_DELETED", "SPR_CONFIRM_VBK_DELETED", "PS_THIRD_PARTY_DELETED", "DOGOVOR_IN_PART",
         "PS_IV_I", "PS_IV_II", "PS_IV_I_VBK", "PS_IV_II_VBK", "GTD_ERRORS"}
 
-    ''' <summary>EXPORT_TO_SELNEZO: one result set per exported table, the client's rows of it (of the one UK when @PS_ID
+    ''' <summary>EXPORT_TO_SELNEZO (and by parts): one result set per exported table, the client's rows of it (of the one UK when @PS_ID
     ''' is given), with the columns of its line in procedures.tsv besides its own; tables kept nowhere here (the
     ''' version, the statistics, the deleted rows) are empty. The checks before it (*_CHECK_BEFORE_EXPORT_TO_SELNEZO)
     ''' list the conflicting UK; none are kept here, so their lists are empty.</summary>
@@ -778,18 +779,26 @@ Public Class SqlStore
         procs.TryGetValue(name, info)
         Dim named = If(info IsNot Nothing AndAlso info.Sets.Count > 0, info.Sets(0), New List(Of String))
         Dim res As New CallResult()
-        For Each tableName In If(name = "EXPORT_TO_SELNEZO", ExportedToClient, {""})
+        ' By parts (EXPORT_TO_SELNEZO_BY_PART): each call answers the rows not yet handed out for the export @D_UNLOAD_FIX,
+        ' at most @REC_COUNT_LIMIT of them, and marks them handed out (D_UNLOAD_SELNEZO), so the calls end with no rows.
+        Dim byPart = name = "EXPORT_TO_SELNEZO_BY_PART"
+        Dim left = If(byPart AndAlso passed.ContainsKey("REC_COUNT_LIMIT"), CInt(Amount(passed("REC_COUNT_LIMIT"))), Integer.MaxValue)
+        For Each tableName In If(name.StartsWith("EXPORT_TO_SELNEZO"), ExportedToClient, {""})
             Dim t As Table = Nothing
             If Not tables.TryGetValue(tableName, t) Then t = New Table()
             Dim rs As New ResultSet()
             rs.Columns.AddRange(named.Concat(t.Columns.Where(Function(c) Not named.Contains(c, StringComparer.OrdinalIgnoreCase))))
             If rs.Columns.Count = 0 Then rs.Columns.Add("RC")
             For Each r In t.Rows.Where(Function(x) Normal(Cell(x, "RESIDENT_ID")) = Normal(passed("RESIDENT_ID")) AndAlso
-                                           (Not passed.ContainsKey("PS_ID") OrElse TypeOf passed("PS_ID") Is DBNull OrElse Normal(Cell(x, "PS_ID")) = Normal(passed("PS_ID"))))
+                                           (Not passed.ContainsKey("PS_ID") OrElse TypeOf passed("PS_ID") Is DBNull OrElse Normal(Cell(x, "PS_ID")) = Normal(passed("PS_ID"))) AndAlso
+                                           (Not byPart OrElse Normal(Cell(x, "D_UNLOAD_SELNEZO")) <> Normal(passed("D_UNLOAD_FIX")))).ToList()
+                If left <= 0 Then Exit For
+                If byPart Then r("D_UNLOAD_SELNEZO") = passed("D_UNLOAD_FIX") : AddColumn(t, "D_UNLOAD_SELNEZO") : left -= 1
                 rs.Rows.Add(rs.Columns.Select(Function(c) Cell(r, c)).ToArray())
             Next
             res.Sets.Add(rs)
         Next
+        If byPart Then Save()
         Return res
     End Function
 
@@ -1311,6 +1320,25 @@ Public Class SqlStore
             Return res
         End If
         Return Nothing
+    End Function
+
+    ''' <summary>*_LOG_USERS_SELECT (the journals of letters and notices made): the users who made the bank's records of the
+    ''' journal (its table *_LOG, by UID), each once, by name (UID_NAME from USERS).</summary>
+    Private Function LogUsers(logTable As String, args As List(Of SqlArg)) As CallResult
+        Dim bank = Normal(args.First(Function(a) a.Name.Equals("BANK_ID", StringComparison.OrdinalIgnoreCase)).Value)
+        Dim log As Table = Nothing, users As Table = Nothing
+        If Not tables.TryGetValue(logTable, log) Then log = New Table()
+        tables.TryGetValue("USERS", users)
+        Dim res As New CallResult()
+        Dim rs As New ResultSet()
+        rs.Columns.AddRange({"UID", "UID_NAME"})
+        For Each uid In log.Rows.Where(Function(r) TypeOf Cell(r, "BANK_ID") Is DBNull OrElse Normal(Cell(r, "BANK_ID")) = bank).Select(Function(r) Cell(r, "UID")).
+                Where(Function(v) Not TypeOf v Is DBNull).GroupBy(Function(v) Normal(v)).Select(Function(g) g.First())
+            Dim user = If(users Is Nothing, Nothing, users.Rows.FirstOrDefault(Function(u) Normal(Cell(u, "UID")) = Normal(uid)))
+            rs.Rows.Add(New Object() {uid, If(user Is Nothing, DBNull.Value, Cell(user, "NAME"))})
+        Next
+        res.Sets.Add(rs)
+        Return res
     End Function
 
     ''' <summary>U172_INFO_CHECK_COMPLIANCE: the check of a UK's payments for gas (172-У): @INFO_RESULT 1 when the UK @PS_ID
