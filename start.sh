@@ -7,6 +7,8 @@ cd "$(dirname "$0")"
 dotnet build src -nologo -v:q
 dotnet build stubs/SqlServer -nologo -v:q
 bash stubs/Printer/printer.sh
+# The ARJ32.EXE stand-in (stubs/Arj) hands on to Debian's arj.
+command -v arj >/dev/null || { apt-get update -qq && DEBIAN_FRONTEND=noninteractive apt-get install -y -qq arj >/dev/null; }
 mkdir -p data
 mono stubs/SqlServer/bin/Debug/net48/SqlServer.exe 1433 "$PWD/data" > data/SqlServer.log 2>&1 &
 db=$!
