@@ -71,7 +71,7 @@ Public Class FrmPS_ZADOL
         Dim KOD_RESIDENT_Name As String = ""
         Dim PS_ID_Name As String = ""
 
-        ' Check returns True only when all its input rules pass. It stops at the first failing
+        ' Check returns True only when all three input rules pass. It stops at the first failing
         ' rule and focuses that field.
         If Me.Check Then
 
@@ -270,11 +270,6 @@ Public Class FrmPS_ZADOL
             Me.txtDSOST.Focus()
             Return False
         End If
-        ' Each date is checked as its field checks it on leaving (FormatInputDate: its message, the focus).
-        For Each box In {Me.txtDEND_C, Me.txtDEND_PO, Me.txtDSOST}
-            FormatInputDate(box, Check)
-            If Not Check Then Return False
-        Next
     End Function
 
     ''' <summary>

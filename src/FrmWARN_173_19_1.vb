@@ -691,11 +691,7 @@ Public Class FrmWARN_173_19_1
         End Try
         FileClose(Num_Out_File)
         If res = True Then
-            Try
-                jj = Shell("notepad.exe " & sDirectory & "173_19_1_WARN.TXT", AppWinStyle.NormalFocus)
-            Catch ex As Exception
-                MsgError("Ошибка при открытии файла." & sDirectory & "173_19_1_WARN.TXT" & vbCrLf & ex.ToString, Me.Text)
-            End Try
+            jj = Shell("notepad.exe " & sDirectory & "173_19_1_WARN.TXT", AppWinStyle.NormalFocus)
         End If
     End Sub
 

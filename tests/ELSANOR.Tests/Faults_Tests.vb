@@ -190,31 +190,4 @@ Public Class Faults_Tests
         Assert.True(opened)
     End Sub
 
-    ' 11.34 Задолженность по основному долгу по учтённым УК: a date that is no date («31.13.2026») is refused as its
-    ' field refuses it, and no report is opened.
-    <Fact>
-    Public Sub DebtByUK_RefusesAnInvalidDate()
-        NewClient("Заёмщик")
-        Dim viewers = -1
-        Dim main = MainWindow()
-        Try
-            Using answers = New ModalAnswers().Answer(Of FrmPS_ZADOL)(
-                Sub(f)
-                    f.txtDSOST.Text = "31.13.2026"
-                    f.RadioBtnPrintWindow.Checked = True
-                    Run(f, "btnPrint_Click")
-                    viewers = Application.OpenForms.OfType(Of FrmReportViewer)().Count()
-                    ' The user puts the date right before leaving (the field would not let the focus go otherwise).
-                    f.txtDSOST.Text = Format(gBaseDate, "dd.MM.yyyy")
-                End Sub)
-                Run(main, "mnuZadolUK_Click")
-                Assert.True(answers.Texts.Count = 1 AndAlso answers.Texts(0).Contains("Неверное значение даты."), String.Join(" | ", answers.Texts))
-            End Using
-        Finally
-            Jobs12_ToDoTests.CloseViewers()
-            CloseMainWindow()
-        End Try
-        Assert.Equal(0, viewers)
-    End Sub
-
 End Class

@@ -23,9 +23,8 @@ Public Class Mono_EnabledTests
     ''' end dates and presses «Выполнить» («Неверный диапазон дат.»), corrects the start date and presses it again.
     ''' Returns what the report viewer shows, and the type and dates as they stood after the message.
     ''' </summary>
-    Private Function RunContractsReport(Of T As Form)(menu As String, typeName As String, typeClass As Integer, ByRef afterMessage As String) As String
-        Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «" & typeName & "»", "@NAMER_FOR_LIST", "ООО «" & typeName & "»")
-        Insert(db.ConnectionString(), "VID_KONTR_INSERT", "@KOD", "@TYPE", typeClass, "@NAMEVID", typeName)
+    Private Function RunContractsReport(Of T As Form)(menu As String, typeName As String, ByRef afterMessage As String) As String
+        Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «" & typeName & "»")
         Dim main = MainWindow()
         Dim kept = ""
         Using answers = New ModalAnswers().Answer(Of T)(
@@ -58,8 +57,8 @@ Public Class Mono_EnabledTests
     <Fact>
     Public Sub SaldoByContracts_KeepsTheTypeAndDatesAfterTheMessage()
         Dim kept As String = Nothing
-        Dim shown = RunContractsReport(Of FrmDOGOVOR_SALDO)("mnuSaldoDogovor_Click", "Контракт (сальдо, Mono)", 4, kept)
-        Assert.Equal("Контракт (сальдо, Mono)|31.12.2026|01.12.2026", Regex.Replace(kept, "^\d+-", ""))
+        Dim shown = RunContractsReport(Of FrmDOGOVOR_SALDO)("mnuSaldoDogovor_Click", "Контракт (экспорт)", kept)
+        Assert.Equal("Контракт (экспорт)|31.12.2026|01.12.2026", Regex.Replace(kept, "^\d+-", ""))
         Assert.Contains("DOGOVOR_LIST_SALDO", shown)
         Assert.Matches("c +01\.11\.2026 +по +01\.12\.2026", shown)
     End Sub
@@ -68,8 +67,8 @@ Public Class Mono_EnabledTests
     <Fact>
     Public Sub DebtByContracts_KeepsTheTypeAndDatesAfterTheMessage()
         Dim kept As String = Nothing
-        Dim shown = RunContractsReport(Of FrmDOGOVOR_ZADOL)("mnuZadolDogovor_Click", "Кредит (задолженность, Mono)", 2, kept)
-        Assert.Equal("Кредит (задолженность, Mono)|31.12.2026|01.12.2026", Regex.Replace(kept, "^\d+-", ""))
+        Dim shown = RunContractsReport(Of FrmDOGOVOR_ZADOL)("mnuZadolDogovor_Click", "Кредитный договор (привлечение)", kept)
+        Assert.Equal("Кредитный договор (привлечение)|31.12.2026|01.12.2026", Regex.Replace(kept, "^\d+-", ""))
         Assert.Contains("DOGOVOR_LIST_ZADOL", shown)
         Assert.Matches("c +01\.11\.2026 +по +01\.12\.2026", shown)
     End Sub
@@ -108,7 +107,7 @@ Public Class Mono_EnabledTests
     <Fact>
     Public Sub MassFillPdInfo_SetsTheTypedDate()
         Dim name = "ООО «ПД Mono " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
-        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@TYPE", "U")
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@TYPE", "U")
         Dim pd = Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@PD_ID", "@RESIDENT_ID", client, "@N_GTD", "10000000/051226/0000001")
         Dim typed = gBaseDate.Date.AddDays(-5)
         Dim main = MainWindow()

@@ -34,7 +34,7 @@ Public Class Mono_FormsTests
             ShowMain(main)
             Run(main, "mnuResidents_Click")
             Dim register = DirectCast(main.GetMDIForm(MDI.MDIForm.Residents), FrmMDI_RESIDENTS)
-            Dim later = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «После F5»", "@NAMER_FOR_LIST", "ООО «После F5»")
+            Dim later = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «После F5»")
             Press(main, Keys.F5)
             Assert.Contains(register.GridResidents.Rows.Cast(Of DataGridViewRow), Function(r) CInt(r.Cells("RESIDENT_ID").Value) = later)
         Finally
@@ -48,9 +48,9 @@ Public Class Mono_FormsTests
     <Fact>
     Public Sub ShortcutKeys_RunTheToolbarActions()
         Dim officer = Insert(db.ConnectionString(), "UPOLNOMB_INSERT", "@UPOLNOMB_ID", "@FIO", "Клавиши Тест", "@DOL", "Кассир")
-        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Клавиши»", "@NAMER_FOR_LIST", "ООО «Клавиши»", "@TYPE", "U")
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Клавиши»", "@TYPE", "U")
         Dim uk = Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", "24020009/1481/0000/1/1", "@D_PS", New Date(2024, 2, 1),
-                        "@PRIZ_138", "2", "@IS_CONTRACT", 1, "@KVALK", "840")
+                        "@PRIZ_138", "2", "@KVALK", "840")
         Dim cards As New List(Of String), signatories = 0
         Dim main = MainWindow()
         Try
@@ -154,7 +154,7 @@ Public Class Mono_FormsTests
     ' the list behind the dialog at once (the dialog refreshes it).
     <Fact>
     Public Sub MovedViolation_LeavesTheList()
-        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Перенос»", "@NAMER_FOR_LIST", "ООО «Перенос»", "@TYPE", "U")
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Перенос»", "@TYPE", "U")
         Dim moved As Integer, before As New List(Of Integer), after As New List(Of Integer)
         Dim answers As ModalAnswers = Nothing
         Dim main = MainWindow()

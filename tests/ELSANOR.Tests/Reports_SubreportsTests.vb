@@ -30,10 +30,10 @@ Public Class Reports_SubreportsTests
         Const Registration = "4. Сведения о постановке на учет, переводе и снятии с учета контракта"
         Const Changes = "5. Сведения о внесении изменений в раздел I ""Учетная информация"""
         Dim name = "ООО «Подотчёты " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
-        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@TYPE", "U")
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@TYPE", "U")
         Dim nPS = "26040020/1000/0000/1/1"
         Dim ps = Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", nPS, "@D_PS", New Date(2026, 4, 2),
-                        "@PRIZ_138", "2", "@IS_CONTRACT", 1, "@N_KONTR", "К-20", "@D_KONTR", New Date(2026, 3, 20))
+                        "@PRIZ_138", "2", "@N_KONTR", "К-20", "@D_KONTR", New Date(2026, 3, 20))
         Insert(db.ConnectionString(), "PS_PEREVOD_INSERT", "@PEREVOD_ID", "@RESIDENT_ID", client, "@PS_ID", ps, "@NPP", 1, "@REGNB", "1000/0000", "@D_OFORM_PEREVOD", New Date(2026, 4, 3))
         Dim folder = Path.Combine(Path.GetTempPath(), "subreports_" & Guid.NewGuid().ToString("N"))
         Dim main = MainWindow()

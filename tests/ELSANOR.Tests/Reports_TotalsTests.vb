@@ -25,7 +25,7 @@ Public Class Reports_TotalsTests
     <Fact>
     Public Sub ListOfPayments_TotalsSumThePaymentsPerCurrency()
         Dim name = "ООО «Итоги " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
-        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name)
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name)
         Insert(db.ConnectionString(), "SCHET_INSERT", "@SCHET_ID", "@RESIDENT_ID", client, "@N_SCHET", "40702840000000000077")
         Dim main = MainWindow()
         Dim shown As String
