@@ -1422,7 +1422,7 @@ Public Class SqlStore
     ''' <summary>GTD_INSERT: a DT received from the FTS, kept under its own @GTD_ID (a DT received again replaces it), with
     ''' the client and UK of the bank whose UK number is @N_PC (0 and 0 when there is none), which it answers.</summary>
     Private Function GtdInsert(args As List(Of SqlArg)) As CallResult
-        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#") AndAlso Not IsStatus(a.Name)).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#") AndAlso Not IsStatus(a.Name)).ToDictionary(Function(a) a.Name, Function(a) Typed(a.Name, a.Value), StringComparer.OrdinalIgnoreCase)
         Dim t As Table = Nothing, ps As Table = Nothing
         If Not tables.TryGetValue("GTD", t) Then t = New Table()
         Dim uk = If(tables.TryGetValue("PS", ps), ps.Rows.FirstOrDefault(Function(r) (TypeOf Cell(r, "BANK_ID") Is DBNull OrElse Normal(Cell(r, "BANK_ID")) = Normal(passed("BANK_ID"))) AndAlso
@@ -1591,13 +1591,17 @@ Public Class SqlStore
     End Function
 
     ''' <summary>A key or number column (*_ID, NPP) kept as int when the program passes its text, a sum (SUM*) as decimal
-    ''' when it passes a whole number or text (SQL Server converts to the column's type).</summary>
+    ''' when it passes a whole number or text, a date column as a date when it passes yyyyMMdd [HH:mm[:ss]] (SQL Server converts to
+    ''' the column's type).</summary>
     Private Shared Function Typed(column As String, v As Object) As Object
         Dim n As Integer, d As Decimal
         If column.StartsWith("SUM", StringComparison.OrdinalIgnoreCase) AndAlso (TypeOf v Is String OrElse TypeOf v Is Integer OrElse TypeOf v Is Long OrElse TypeOf v Is Double) AndAlso
            Decimal.TryParse(TdsType.ToText(v).Trim(), NumberStyles.Float, CultureInfo.InvariantCulture, d) Then Return d
         If TypeOf v Is String AndAlso (column.EndsWith("_ID", StringComparison.OrdinalIgnoreCase) OrElse column.Equals("NPP", StringComparison.OrdinalIgnoreCase)) AndAlso
            Integer.TryParse(DirectCast(v, String).Trim(), NumberStyles.None, CultureInfo.InvariantCulture, n) Then Return n
+        ' A date column (D_*, *_D_*, DKOR, GD1 of a DT) passed as its text yyyyMMdd [HH:mm[:ss]] (FrmGTD_ES) is kept as a date.
+        If TypeOf v Is String AndAlso Text.RegularExpressions.Regex.IsMatch(column, "^(D_.*|.*_D_.*|DKOR|GD\d)$", Text.RegularExpressions.RegexOptions.IgnoreCase) AndAlso
+           Text.RegularExpressions.Regex.IsMatch(DirectCast(v, String).Trim(), "^\d{8}( \d{2}:\d{2}(:\d{2})?)?$") Then Return TdsType.ToDate(DirectCast(v, String).Trim())
         Return v
     End Function
 
