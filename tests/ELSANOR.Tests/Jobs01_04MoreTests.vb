@@ -42,6 +42,8 @@ Public Class Jobs01_04MoreTests
                 Run(main, "mnuFind_Click")
                 Dim search = FFrmSearch
                 search.tabGlobalSearch.SelectedTab = search.tabResident
+                ' All groups (the search opens on the current group, which another job may have chosen).
+                search.cmbGroups.SelectedValue = -1
                 ' With no criterion the search is refused.
                 search.btnFindResident.PerformClick()
                 Assert.Contains(answers.Texts, Function(t) t.Contains("Задайте критерии отбора для поиска информации."))
