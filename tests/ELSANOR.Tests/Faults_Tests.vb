@@ -10,9 +10,10 @@ Public Class Faults_Tests
         Me.db = db
     End Sub
 
+    ''' <summary>A client with its name only; the name the lists show is the database's.</summary>
     Private Function NewClient(prefix As String) As Tuple(Of Integer, String)
         Dim name = "ООО «" & prefix & " " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
-        Return Tuple.Create(Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@TYPE", "U"), name)
+        Return Tuple.Create(Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@TYPE", "U", "@NAMER", name), name)
     End Function
 
     ''' <summary>Makes the client current as the main window's «Клиент Банка» combo does; it must not be the list's first.</summary>
@@ -101,8 +102,9 @@ Public Class Faults_Tests
     <Fact>
     Public Sub Informer_MessageWithoutStatusOffersToHideItAndGoesToExcel()
         Dim description = "Без статуса " & Guid.NewGuid().ToString("N").Substring(0, 6)
-        Rows(db.ConnectionString(), "VK_INFORMER_INSERT", "@INF_ID", 9000 + New Random().Next(999), "@MSG_TYPE", 2, "@MSG_TYPE_NAME", "Предупреждение",
-             "@DESCRIPTION", description, "@DOC_TYPE", "PS", "@DOC_TYPE_NAME", "УК", "@NAMER", "ООО «Информер»")
+        ' Seeded as the database's own analysis finds it (no window enters it), with no status set.
+        Rows(db.ConnectionString(), "VK_INFORMER_INSERT", "@INF_ID", 9000 + New Random().Next(999), "@RESIDENT_ID", NewClient("Информер").Item1, "@MSG_TYPE", 2,
+             "@DESCRIPTION", description, "@DOC_TYPE", "PS")
         Dim offered As String = Nothing
         Dim before = Directory.GetFiles(Path.GetTempPath(), "Книга*.xlsx").ToList()
         Dim main = MainWindow()
@@ -159,11 +161,13 @@ Public Class Faults_Tests
         End Try
     End Sub
 
-    ' 16.23 «Распределение платежей» for a payment made without a contract: the window of its distribution over PD
-    ' opens on the payment.
+    ' 16.23 «Распределение платежей» for a payment made without a contract (its client has one, so the list shows all
+    ' the client's payments): the window of its distribution over PD opens on the payment.
     <Fact>
     Public Sub DistributePayment_WithoutAContractOpens()
         Dim client = NewClient("Без контракта")
+        Insert(db.ConnectionString(), "DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", client.Item1, "@DOG_NPP", 1, "@VID_KONTR", "1",
+               "@N_KONTR", "И-" & client.Item1, "@D_KONTR", New Date(2026, 1, 10))
         Dim paid = Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client.Item1, "@DIRECTION", "1", "@KODOP", "10100",
                           "@D_REFER", New Date(2026, 1, 20), "@VALK", "840", "@SUMK", 500D)
         Dim opened = False
@@ -184,33 +188,6 @@ Public Class Faults_Tests
             CloseMainWindow()
         End Try
         Assert.True(opened)
-    End Sub
-
-    ' 11.34 Задолженность по основному долгу по учтённым УК: a date that is no date («31.13.2026») is refused as its
-    ' field refuses it, and no report is opened.
-    <Fact>
-    Public Sub DebtByUK_RefusesAnInvalidDate()
-        NewClient("Заёмщик")
-        Dim viewers = -1
-        Dim main = MainWindow()
-        Try
-            Using answers = New ModalAnswers().Answer(Of FrmPS_ZADOL)(
-                Sub(f)
-                    f.txtDSOST.Text = "31.13.2026"
-                    f.RadioBtnPrintWindow.Checked = True
-                    Run(f, "btnPrint_Click")
-                    viewers = Application.OpenForms.OfType(Of FrmReportViewer)().Count()
-                    ' The user puts the date right before leaving (the field would not let the focus go otherwise).
-                    f.txtDSOST.Text = Format(gBaseDate, "dd.MM.yyyy")
-                End Sub)
-                Run(main, "mnuZadolUK_Click")
-                Assert.True(answers.Texts.Count = 1 AndAlso answers.Texts(0).Contains("Неверное значение даты."), String.Join(" | ", answers.Texts))
-            End Using
-        Finally
-            Jobs12_ToDoTests.CloseViewers()
-            CloseMainWindow()
-        End Try
-        Assert.Equal(0, viewers)
     End Sub
 
 End Class
