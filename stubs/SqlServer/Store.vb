@@ -115,7 +115,7 @@ Public Class SqlStore
             If name = "GTD_INSERT" Then Return GtdInsert(args)
             If name = "U172_INFO_CHECK_COMPLIANCE" Then Return GasPaymentCheck(args)
             If name = "PS_LIST_SALDO" Then Return SaldoList(args)
-            If name = "GTD_KVIT_SELECT" Then Return FtsReceipts(args)
+            If name = "GTD_KVIT_SELECT" OrElse name = "STAT_KVIT_SELECT" Then Return FtsReceipts(name, args)
             If name.EndsWith("_LOG_USERS_SELECT") Then Return LogUsers(name.Substring(0, name.Length - "_USERS_SELECT".Length), args)
             If name = "U4498_ARHOS_MAKE_ARH_AND_ONE_OS" OrElse name = "U4498_ARHOS_MAKE_PROTOCOL" Then Return ViolationsArchive(name, args)
             If name = "U172_INFO_CHECK_EXIST" Then Return GasRequestExists(args)
@@ -1324,15 +1324,16 @@ Public Class SqlStore
         Return Nothing
     End Function
 
-    ''' <summary>GTD_KVIT_SELECT: the receipts made for the DT messages received from the FTS, that is the bank's received
-    ''' messages (GTD_ARJ_FTS_DETAILS) with a receipt stored (KVIT_FILENAME, the file KVIT answered as KVIT_FILE).</summary>
-    Private Function FtsReceipts(args As List(Of SqlArg)) As CallResult
+    ''' <summary>GTD_KVIT_SELECT, STAT_KVIT_SELECT: the receipts made for the DT (statistical form) messages received from the
+    ''' FTS, that is the bank's received messages (GTD_ARJ_FTS_DETAILS, STAT_ARJ_FTS_DETAILS) with a receipt stored
+    ''' (KVIT_FILENAME, the file KVIT answered as KVIT_FILE).</summary>
+    Private Function FtsReceipts(name As String, args As List(Of SqlArg)) As CallResult
         Dim bank = Normal(args.First(Function(a) a.Name.Equals("BANK_ID", StringComparison.OrdinalIgnoreCase)).Value)
         Dim received As Table = Nothing
-        If Not tables.TryGetValue("GTD_ARJ_FTS_DETAILS", received) Then received = New Table()
+        If Not tables.TryGetValue(If(name.StartsWith("GTD"), "GTD", "STAT") & "_ARJ_FTS_DETAILS", received) Then received = New Table()
         Dim res As New CallResult()
         Dim rs As New ResultSet()
-        rs.Columns.AddRange(procs("GTD_KVIT_SELECT").Sets(0))
+        rs.Columns.AddRange(procs(name).Sets(0))
         For Each r In received.Rows.Where(Function(x) Normal(Cell(x, "BANK_ID")) = bank AndAlso TdsType.ToText(Cell(x, "KVIT_FILENAME")).Trim() <> "")
             rs.Rows.Add(rs.Columns.Select(Function(c) If(c = "KVIT_FILE", Cell(r, "KVIT"), Cell(r, c))).ToArray())
         Next
@@ -1427,6 +1428,10 @@ Public Class SqlStore
         If Not tables.TryGetValue("GTD", t) Then t = New Table()
         Dim uk = If(tables.TryGetValue("PS", ps), ps.Rows.FirstOrDefault(Function(r) (TypeOf Cell(r, "BANK_ID") Is DBNull OrElse Normal(Cell(r, "BANK_ID")) = Normal(passed("BANK_ID"))) AndAlso
                                                                    passed.ContainsKey("N_PC") AndAlso Normal(Cell(r, "N_PS")) = Normal(passed("N_PC"))), Nothing)
+        ' The DT's dates come as text literals ('yyyyMMdd'); the columns keep dates.
+        For Each k In {"GD1", "DKOR"}
+            If passed.ContainsKey(k) AndAlso TypeOf passed(k) Is String AndAlso Text.RegularExpressions.Regex.IsMatch(CStr(passed(k)).Trim(), "^\d{8}( \d{2}:\d{2}(:\d{2})?)?$") Then passed(k) = TdsType.ToDate(CStr(passed(k)).Trim())
+        Next
         passed("RESIDENT_ID") = If(uk Is Nothing, CObj(0), Cell(uk, "RESIDENT_ID"))
         passed("PS_ID") = If(uk Is Nothing, CObj(0), Cell(uk, "PS_ID"))
         If passed.ContainsKey("GTD_ID") Then t.Rows.RemoveAll(Function(r) Normal(Cell(r, "BANK_ID")) = Normal(passed("BANK_ID")) AndAlso Normal(Cell(r, "GTD_ID")) = Normal(passed("GTD_ID")))

@@ -80,6 +80,46 @@ Public Class Jobs13_ExchangeTests
     End Sub
 
 
+    ' 14.8 347-П: Список сформированных квитанций о принятии (непринятии) ЭС: the chosen receipts are unloaded to files,
+    ' with a protocol.
+    <Fact>
+    Public Sub StatReceiptList_UnloadsTheChosenReceipts()
+        ReadBCCASSET()
+        Dim name = "KVIT_" & Guid.NewGuid().ToString("N").Substring(0, 8) & ".xml"
+        Dim body = Text.Encoding.GetEncoding(1251).GetBytes("<?xml version=""1.0"" encoding=""windows-1251""?><Квитанция/>")
+        ' A statistical form message received from the FTS and its receipt, as the reception (14.7, FrmSTAT_ES) stores them.
+        Dim received = Insert(db.ConnectionString(), "STAT_ARJ_FTS_DETAILS_INSERT", "@STAT_ARJ_FTS_DETAILS_ID", "@NFILE_ESSF", "ESSF_" & name,
+                              "@N_ESSF", "1", "@D_ESSF", Date.Today, "@REZ_ESSF", "1", "@UID", BCCAS.Current.User.UID)
+        Rows(db.ConnectionString(), "STAT_ARJ_FTS_DETAILS_UPDATE", "@STAT_ARJ_FTS_DETAILS_ID", received, "@KVIT_FILEPATH", Path.Combine(Path.GetTempPath(), name),
+             "@KVIT_FILENAME", name, "@KVIT", body)
+        Dim outDir = Path.Combine(Path.GetTempPath(), "kvit_" & Guid.NewGuid().ToString("N"))
+        Dim protocols = Path.Combine(Path.GetTempPath(), "prot_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(protocols)
+        Dim main = MainWindow()
+        Dim keptProtocols = Common.gPathProtokol
+        Common.gPathProtokol = protocols
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmSTAT_KVIT_UNLOAD)(
+                Sub(f)
+                    f.btnFiltr.PerformClick()
+                    f.tbPathToKVIT.Text = outDir
+                    f.gridES.ChooseAllRows(True)
+                    f.btnRun.PerformClick()
+                End Sub)
+                answers.Yes = True
+                Run(main, "MnuSTAT_KVIT_UNLOAD_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Выгрузка квитанций успешно выполнена."))
+            End Using
+            Assert.Equal(body, File.ReadAllBytes(Path.Combine(outDir, name)))
+            Dim protocol = Directory.GetFiles(protocols).Single()
+            Assert.Contains(name, File.ReadAllText(protocol, Text.Encoding.Default))
+        Finally
+            CloseMainWindow()
+            Common.gPathProtokol = keptProtocols
+        End Try
+    End Sub
+
+
     ' 14.13 211-П: Журнал регистрации архивных файлов lists the archives, and one is deleted with its queries' link.
     <Fact>
     Public Sub FnsArchiveJournal_ListsAndDeletes()
