@@ -1428,10 +1428,6 @@ Public Class SqlStore
         If Not tables.TryGetValue("GTD", t) Then t = New Table()
         Dim uk = If(tables.TryGetValue("PS", ps), ps.Rows.FirstOrDefault(Function(r) (TypeOf Cell(r, "BANK_ID") Is DBNull OrElse Normal(Cell(r, "BANK_ID")) = Normal(passed("BANK_ID"))) AndAlso
                                                                    passed.ContainsKey("N_PC") AndAlso Normal(Cell(r, "N_PS")) = Normal(passed("N_PC"))), Nothing)
-        ' The DT's dates come as text literals ('yyyyMMdd'); the columns keep dates.
-        For Each k In {"GD1", "DKOR"}
-            If passed.ContainsKey(k) AndAlso TypeOf passed(k) Is String AndAlso Text.RegularExpressions.Regex.IsMatch(CStr(passed(k)).Trim(), "^\d{8}( \d{2}:\d{2}(:\d{2})?)?$") Then passed(k) = TdsType.ToDate(CStr(passed(k)).Trim())
-        Next
         passed("RESIDENT_ID") = If(uk Is Nothing, CObj(0), Cell(uk, "RESIDENT_ID"))
         passed("PS_ID") = If(uk Is Nothing, CObj(0), Cell(uk, "PS_ID"))
         If passed.ContainsKey("GTD_ID") Then t.Rows.RemoveAll(Function(r) Normal(Cell(r, "BANK_ID")) = Normal(passed("BANK_ID")) AndAlso Normal(Cell(r, "GTD_ID")) = Normal(passed("GTD_ID")))
