@@ -117,6 +117,8 @@ Public Class SqlStore
             If name = "PS_LIST_SALDO" Then Return SaldoList(args)
             If name = "GTD_KVIT_SELECT" OrElse name = "STAT_KVIT_SELECT" Then Return FtsReceipts(name, args)
             If name.EndsWith("_LOG_USERS_SELECT") Then Return LogUsers(name.Substring(0, name.Length - "_USERS_SELECT".Length), args)
+            Dim journal = EventLog(name, args)
+            If journal IsNot Nothing Then Return journal
             If name = "U4498_ARHOS_MAKE_ARH_AND_ONE_OS" OrElse name = "U4498_ARHOS_MAKE_PROTOCOL" Then Return ViolationsArchive(name, args)
             If name = "U172_INFO_CHECK_EXIST" Then Return GasRequestExists(args)
             If name = "P788_QUERY_MAKE" OrElse name = "P788_ES_MAKE" Then Return DtMessage(name, args)
@@ -272,6 +274,7 @@ Public Class SqlStore
                     End If
             End Select
 
+            If current IsNot Nothing AndAlso verb <> "SELECT" AndAlso verb <> "SEL" Then Audit(tableName, verb, current, passed)
             If name = "LOG_IN_OUT_SELECT" AndAlso res.Sets.Count > 0 Then CodeNames(res.Sets(0))
             ' An electronic copy's NAME_PATH_URL, as its lists show it: the path or URL, else the name of the file kept here.
             If tableName = "GRAFIC_FILES" AndAlso res.Sets.Count > 0 Then
@@ -1367,6 +1370,49 @@ Public Class SqlStore
 
     ''' <summary>*_LOG_USERS_SELECT (the journals of letters and notices made): the users who made the bank's records of the
     ''' journal (its table *_LOG, by UID), each once, by name (UID_NAME from USERS).</summary>
+    ''' <summary>The registers whose «Журнал событий» (FrmLOG) reads LOG_<name>_SELECT, by that name: their tables.</summary>
+    Private Shared ReadOnly Journaled As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase) From {
+        {"UPOLNOMB", "UPOLNOMB"}, {"RESIDENTS", "RESIDENTS"}, {"UPOLNOMR", "UPOLNOMR"}, {"SCHET", "SCHET"}, {"IN_PART", "IN_PART"},
+        {"IN_PART_BANKS", "IN_PART_BANKS"}, {"THIRD_PARTY", "THIRD_PARTY"}, {"DOGOVOR", "DOGOVOR"}, {"PS", "PS"}, {"OPLATA", "OPLATA"},
+        {"SPR_VAL_OPR", "SPR_VAL_OPR"}, {"PD", "SPR_CONFIRM"}, {"GRAFIC_FILE", "GRAFIC_FILES"}}
+
+    ''' <summary>The audit row the database writes on each change of a journaled register (table EVENT_LOG): who (@UID
+    ''' and that user's login and name), when, what, and the record's ids.</summary>
+    Private Sub Audit(tableName As String, verb As String, row As Dictionary(Of String, Object), passed As Dictionary(Of String, Object))
+        If Not Journaled.ContainsValue(tableName.ToUpperInvariant()) Then Return
+        Dim log As Table = Nothing, users As Table = Nothing
+        If Not tables.TryGetValue("EVENT_LOG", log) Then log = New Table()
+        tables.TryGetValue("USERS", users)
+        Dim uid = If(passed.ContainsKey("UID"), passed("UID"), DBNull.Value)
+        Dim user = If(users Is Nothing, Nothing, users.Rows.FirstOrDefault(Function(u) Normal(Cell(u, "UID")) = Normal(uid)))
+        Dim what = If(verb = "INSERT", "Добавление записи", If(verb = "DELETE", "Удаление записи", If(verb = "CLOSE", "Закрытие/открытие для редактирования", If(verb = "AUTHORISE", "Авторизация", "Изменение записи"))))
+        Dim entry As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {
+            {"ID", log.Rows.Count + 1}, {"TABLE_NAME", tableName.ToUpperInvariant()}, {"EVENT_TIME", Now}, {"EVENT_NAME", what}, {"UID", uid},
+            {"LOGIN", If(user Is Nothing, DBNull.Value, Cell(user, "LOGIN"))}, {"LOGIN_FULL", If(user Is Nothing, DBNull.Value, Cell(user, "NAME"))}}
+        For Each kv In row.Where(Function(x) x.Key.EndsWith("_ID", StringComparison.OrdinalIgnoreCase) OrElse x.Key.EndsWith("_NPP", StringComparison.OrdinalIgnoreCase))
+            entry(kv.Key) = kv.Value
+        Next
+        AddRow("EVENT_LOG", log, entry)
+    End Sub
+
+    ''' <summary>LOG_<register>_SELECT: the audit rows of that register's record named by the passed ids, oldest first.</summary>
+    Private Function EventLog(name As String, args As List(Of SqlArg)) As CallResult
+        If Not name.StartsWith("LOG_") OrElse Not name.EndsWith("_SELECT") Then Return Nothing
+        Dim table As String = Nothing
+        If Not Journaled.TryGetValue(name.Substring(4, name.Length - 4 - "_SELECT".Length), table) Then Return Nothing
+        Dim log As Table = Nothing
+        If Not tables.TryGetValue("EVENT_LOG", log) Then log = New Table()
+        Dim res As New CallResult()
+        Dim rs As New ResultSet()
+        rs.Columns.AddRange(procs(name).Sets(0))
+        For Each r In log.Rows.Where(Function(x) Normal(Cell(x, "TABLE_NAME")) = Normal(table) AndAlso
+                                         args.All(Function(a) a.Name.StartsWith("#") OrElse TypeOf Cell(x, a.Name) Is DBNull OrElse Normal(Cell(x, a.Name)) = Normal(a.Value)))
+            rs.Rows.Add(rs.Columns.Select(Function(c) Cell(r, c)).ToArray())
+        Next
+        res.Sets.Add(rs)
+        Return res
+    End Function
+
     Private Function LogUsers(logTable As String, args As List(Of SqlArg)) As CallResult
         Dim bank = Normal(args.First(Function(a) a.Name.Equals("BANK_ID", StringComparison.OrdinalIgnoreCase)).Value)
         Dim log As Table = Nothing, users As Table = Nothing

@@ -65,22 +65,35 @@ Public Class Jobs04_RegisterActionsTests
         End Try
     End Sub
 
-    ' 4.4 «Журнал событий» opens the event log of the current record.
+    ' 4.4 «Журнал событий» opens the event log of the current record: a change made through the window is in it,
+    ' with the user who made it.
     <Fact>
     Public Sub EventLog_OpensForTheCurrentRecord()
         Dim id = Officer("Журнал Тест")
         Dim main = MainWindow()
         Dim shown As FrmLOG = Nothing
+        Dim events As New List(Of String)
         Try
             Dim register = OfficersOn(main, id)
             Assert.Equal(id, MDI.CurrentID.UPOLNOMB_ID)
-            Using answers = New ModalAnswers().Answer(Of FrmLOG)(Sub(f) shown = f)
+            Toolbar(main, main.btnCloseOpen)
+            register.GridUpolnomB.SetCurrentRow(New PrimaryKey From {{"UPOLNOMB_ID", id}})
+            MDI.SelectDocument(MDI.MDIForm.UpolnomB)
+            Using answers = New ModalAnswers().Answer(Of FrmLOG)(
+                Sub(f)
+                    shown = f
+                    For Each r In f.gridLOG.Rows.Cast(Of DataGridViewRow)
+                        Dim v = DirectCast(r.DataBoundItem, DataRowView).Row
+                        If Not IsDBNull(v("LOGIN")) Then events.Add(CStr(v("EVENT_NAME")))
+                    Next
+                End Sub)
                 Run(register, "DocumentsContextMenu_ItemClicked", register.DocumentsContextMenu, New ToolStripItemClickedEventArgs(register.menuLog))
             End Using
         Finally
             CloseMainWindow()
         End Try
         Assert.NotNull(shown)
+        Assert.Single(events)
     End Sub
 
     ' 4.6 «Обновить информацию» reloads the registers: a client written meanwhile appears in the clients list.
