@@ -162,6 +162,7 @@ Public Class SqlStore
             ' The kinds of contracts are read by type (VK.Vid_KontrRead): 0 all, 1 contracts, 2 credit agreements (3, 4: NarrowedBy); PS_SELECT @TYPE 0 all.
             If (name = "VID_KONTR_SELECT" OrElse name = "PS_SELECT") AndAlso passed.ContainsKey("TYPE") AndAlso Normal(passed("TYPE")) = "0" Then passed.Remove("TYPE")
             Dim narrow = NarrowedBy(name, info, passed)
+            narrow = Unauthorised(narrow, passed)
             ' UK_PERIODIC_GROUPS_DELETE: a UK's editors send its earlier registration records again in full, so all but its
             ' current (last) one are cleared first; so are a credit UK's tranches, repayments and loans.
             If name = "UK_PERIODIC_GROUPS_DELETE" AndAlso passed.ContainsKey("PS_ID") Then
@@ -1620,6 +1621,13 @@ Public Class SqlStore
                            (Not credit.HasValue OrElse IsCredit(Value(r, "VID_KONTR")) = credit.Value) AndAlso
                            (Not last OrElse CInt(Computed("PR_LAST", r)) = 1) AndAlso
                            (Not noContract OrElse TypeOf Cell(r, "DOG_ID") Is DBNull)
+    End Function
+
+    ''' <summary>@FLAG_NO_AUTHORISE 1, the lists' filter «not authorised» (payments, PD, VO, UK, contracts): only the rows
+    ''' without D_AUTHORISE.</summary>
+    Private Shared Function Unauthorised(narrow As Func(Of Dictionary(Of String, Object), Boolean), passed As Dictionary(Of String, Object)) As Func(Of Dictionary(Of String, Object), Boolean)
+        If Not passed.ContainsKey("FLAG_NO_AUTHORISE") OrElse Normal(passed("FLAG_NO_AUTHORISE")) <> "1" Then Return narrow
+        Return Function(r) narrow(r) AndAlso TypeOf Cell(r, "D_AUTHORISE") Is DBNull
     End Function
 
     ''' <summary>Whether a kind of contract is a credit agreement's (its VID_KONTR row of TYPE 2).</summary>

@@ -97,4 +97,21 @@ Public Class Jobs07_PaymentsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub FilterNotAuthorised_ListsOnlyPaymentsNotAuthorised() ' 7.1 filter «неавторизованные»
+        Using jobs As New DocumentJobs(db)
+            Dim first = Payment(jobs, 1, "1", "840", 100D, "840", 100D)
+            Dim second = Payment(jobs, 2, "1", "840", 10D, "840", 10D)
+            Dim frm = jobs.Open(Of FrmMDI_OPLATA)(MDI.MDIForm.Oplata)
+            CType(frm.Table, BCCAS.Data.GridView).SetCurrentRow(New BCCAS.Data.PrimaryKey From {{"OPL_ID", first}})
+            jobs.Answering(Sub() frm.Authorise())
+            Try
+                DocumentJobs.Handler(frm, "DocumentsContextMenuFilter_ItemClicked", frm.DocumentsContextMenuFilter, New ToolStripItemClickedEventArgs(frm.menuFilterNoAuthorise))
+                Assert.Equal({second}, Listed(frm).ToArray())
+            Finally
+                FrmMDI_OPLATA.Filter = 0
+            End Try
+        End Using
+    End Sub
+
 End Class
