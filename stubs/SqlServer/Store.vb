@@ -115,6 +115,7 @@ Public Class SqlStore
             If name = "GTD_INSERT" Then Return GtdInsert(args)
             If name = "U172_INFO_CHECK_COMPLIANCE" Then Return GasPaymentCheck(args)
             If name = "PS_LIST_SALDO" Then Return SaldoList(args)
+            If name = "DOGOVOR_SELECT_LIST_OPLATA" OrElse name = "UK_OPLATA_SELECT" Then Return PaymentsOf(name, args)
             If name = "GTD_KVIT_SELECT" OrElse name = "STAT_KVIT_SELECT" Then Return FtsReceipts(name, args)
             If name.EndsWith("_LOG_USERS_SELECT") Then Return LogUsers(name.Substring(0, name.Length - "_USERS_SELECT".Length), args)
             If name = "U4498_ARHOS_MAKE_ARH_AND_ONE_OS" OrElse name = "U4498_ARHOS_MAKE_PROTOCOL" Then Return ViolationsArchive(name, args)
@@ -2072,6 +2073,50 @@ Public Class SqlStore
             End If
         End While
         Return sb.ToString()
+    End Function
+
+    ''' <summary>DOGOVOR_SELECT_LIST_OPLATA: the payments (OPLATA) of a contract: those of its DOG_ID or of a UK (PS) on it,
+    ''' of the version @DOG_NPP (0: all), @TYPE 1 those written off to a UK, 2 the others. UK_OPLATA_SELECT: a UK's payments,
+    ''' OPLATA rows (OPLATA_TYPE 0) and those of its VBK, OPLATA_VBK rows (OPLATA_TYPE 1, OPL_ID their OPL_VBK_ID).</summary>
+    Private Function PaymentsOf(name As String, args As List(Of SqlArg)) As CallResult
+        Dim passed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+        For Each a In args
+            passed(a.Name) = a.Value
+        Next
+        Dim arg = Function(n As String) If(passed.ContainsKey(n), Normal(passed(n)), "")
+        Dim rowsOf = Function(t As String) If(tables.ContainsKey(t), tables(t).Rows, New List(Of Dictionary(Of String, Object)))
+        Dim found As New List(Of Tuple(Of Integer, Dictionary(Of String, Object)))
+        If name = "UK_OPLATA_SELECT" Then
+            For Each r In rowsOf("OPLATA").Where(Function(x) Normal(Cell(x, "PS_ID")) = arg("PS_ID"))
+                found.Add(Tuple.Create(0, r))
+            Next
+            For Each r In rowsOf("OPLATA_VBK").Where(Function(x) Normal(Cell(x, "PS_ID")) = arg("PS_ID"))
+                found.Add(Tuple.Create(1, r))
+            Next
+        Else
+            Dim uks = rowsOf("PS").Where(Function(x) Normal(Cell(x, "DOG_ID")) = arg("DOG_ID")).Select(Function(x) Normal(Cell(x, "PS_ID"))).ToList()
+            For Each r In rowsOf("OPLATA").Where(Function(x) Normal(Cell(x, "DOG_ID")) = arg("DOG_ID") OrElse uks.Contains(Normal(Cell(x, "PS_ID"))))
+                If arg("DOG_NPP") <> "" AndAlso arg("DOG_NPP") <> "0" AndAlso Normal(Cell(r, "DOG_NPP")) <> arg("DOG_NPP") Then Continue For
+                Dim toUk = Not TypeOf Cell(r, "PS_ID") Is DBNull AndAlso Normal(Cell(r, "PS_ID")) <> "0"
+                If (arg("TYPE") = "1" AndAlso Not toUk) OrElse (arg("TYPE") = "2" AndAlso toUk) Then Continue For
+                found.Add(Tuple.Create(0, r))
+            Next
+        End If
+        Dim cols As New List(Of String)
+        If procs.ContainsKey(name) AndAlso procs(name).Sets.Count > 0 Then cols.AddRange(procs(name).Sets(0))
+        For Each t In {"OPLATA", "OPLATA_VBK"}
+            If tables.ContainsKey(t) Then cols.AddRange(tables(t).Columns.Where(Function(c) Not cols.Contains(c, StringComparer.OrdinalIgnoreCase)))
+        Next
+        Dim rs As New ResultSet()
+        rs.Columns.AddRange(cols)
+        For Each f In found
+            rs.Rows.Add(cols.Select(Function(c) If(c.Equals("OPLATA_TYPE", StringComparison.OrdinalIgnoreCase), CObj(f.Item1),
+                                               If(f.Item1 = 1 AndAlso c.Equals("OPL_ID", StringComparison.OrdinalIgnoreCase), Cell(f.Item2, "OPL_VBK_ID"),
+                                               If(TypeOf Cell(f.Item2, c) Is DBNull, Computed(c, f.Item2), Cell(f.Item2, c))))).ToArray())
+        Next
+        Dim res As New CallResult()
+        res.Sets.Add(rs)
+        Return res
     End Function
 
 End Class

@@ -110,4 +110,34 @@ Public Class Jobs05_06_ContractChainTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub PaymentUnderTheUK_IsListedInTheContractCardAndTheUKCard() ' 5.5, 6.6
+        Using jobs As New DocumentJobs(db)
+            Dim ps = jobs.RegisterUK()
+            Dim uk = jobs.Rows("UK_SELECT", "@PS_ID", ps).Rows(0)
+            Dim opl = jobs.AddPayment("100", nPS:=CStr(uk("N_PS")))
+            jobs.Messages.Clear()
+
+            ' The contract card lists the payment made under the UK on the contract (no contract rows in its payment grid).
+            Dim frm = jobs.Open(Of FrmMDI_DOGOVOR)(MDI.MDIForm.Dogovor)
+            frm.Table.CurrentCell = frm.Table.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("DOG_ID").Value) = CInt(uk("DOG_ID"))).Cells("DOG_ID")
+            Dim listed As String() = Nothing
+            jobs.Driving(Of FrmDOGOVOR_Contract)(Sub() frm.Edit(),
+                Sub(card) Jobs06_UkMoreTests.OnCard(card, Sub() listed = CType(card.gridOPLATA.DataSource, DataSet).Tables("OPLATA").Rows.Cast(Of DataRow).Select(Function(r) Convert.ToString(r("OPL_ID"))).ToArray()))
+            Assert.DoesNotContain(jobs.Messages, Function(m) m.Contains("DBNull"))
+            Assert.Equal({CStr(opl)}, listed)
+
+            ' The UK card's section 2 shows it in its payment grid as a payment (OPLATA_TYPE 0).
+            Dim list = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+            list.Table.CurrentCell = list.Table.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PS_ID").Value) = ps).Cells("PS_ID")
+            Dim shown As String() = Nothing
+            jobs.Driving(Of FrmUK_Contract)(Sub() list.Edit(),
+                Sub(card) Jobs06_UkMoreTests.OnCard(card, Sub()
+                                                              CType(Jobs06_UkMoreTests.Field(card, "cmbVBKSection"), ComboBox).SelectedValue = "R2"
+                                                              shown = card.gridOplata.Rows.Cast(Of DataGridViewRow).Select(Function(r) Convert.ToString(r.Cells("OPLATA_TYPE").Value) & " " & Convert.ToString(r.Cells("OPL_ID").Value)).ToArray()
+                                                          End Sub))
+            Assert.Equal({"0 " & opl}, shown)
+        End Using
+    End Sub
+
 End Class
