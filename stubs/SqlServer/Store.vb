@@ -274,6 +274,7 @@ Public Class SqlStore
             End Select
 
             If name = "LOG_IN_OUT_SELECT" AndAlso res.Sets.Count > 0 Then CodeNames(res.Sets(0))
+            If (name = "SPR_CONFIRM_SELECT_SPD" OrElse name = "SPR_VAL_OPR_SELECT_SVO") AndAlso res.Sets.Count > 0 Then OnePerCertificate(res.Sets(0))
             ' An electronic copy's NAME_PATH_URL, as its lists show it: the path or URL, else the name of the file kept here.
             If tableName = "GRAFIC_FILES" AndAlso res.Sets.Count > 0 Then
                 Dim url = res.Sets(0).Columns.IndexOf("NAME_PATH_URL"), p = res.Sets(0).Columns.IndexOf("PATH"), n = res.Sets(0).Columns.IndexOf("NAME_FILE")
@@ -2118,5 +2119,14 @@ Public Class SqlStore
         res.Sets.Add(rs)
         Return res
     End Function
+
+    ''' <summary>SPR_CONFIRM_SELECT_SPD / SPR_VAL_OPR_SELECT_SVO list certificates, not their PD / operations: one row per
+    ''' SPR_ID (its first PD's or operation's), none for the rows outside any certificate.</summary>
+    Private Shared Sub OnePerCertificate(rs As ResultSet)
+        Dim i = rs.Columns.FindIndex(Function(c) c.Equals("SPR_ID", StringComparison.OrdinalIgnoreCase))
+        If i < 0 Then Return
+        Dim seen As New HashSet(Of String)
+        rs.Rows.RemoveAll(Function(r) TypeOf r(i) Is DBNull OrElse Not seen.Add(Normal(r(i))))
+    End Sub
 
 End Class

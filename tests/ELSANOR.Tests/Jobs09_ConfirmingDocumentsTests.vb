@@ -27,7 +27,7 @@ Public Class Jobs09_ConfirmingDocumentsTests
     End Sub
 
     <Fact>
-    Public Sub BrowseCertificates_ListsCertificatesAndTheDocumentsOfTheCurrentOne() ' 9.2
+    Public Sub BrowseCertificates_ListsCertificatesAndTheDocumentsOfTheCurrentOne() ' 9.2, 9.4, 9.7 (one row per certificate)
         Using jobs As New DocumentJobs(db)
             Dim a = jobs.AddDocument(jobs.RegisterUK(), "ГТД-5", "10")
 
@@ -42,6 +42,37 @@ Public Class Jobs09_ConfirmingDocumentsTests
                 Assert.Equal({spd}, Listed(frm.GridSPD, "SPR_ID"))
             Next
             Assert.Equal({a}, Listed(frm.GridPD, "PD_ID"))
+
+            ' A second document entered in the current certificate («Добавить ПД»): still one row for the certificate.
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmSPR_CONFIRMD_181I)(
+                    Sub(d)
+                        d.tbD_DOC.Text = "01.05.2024"
+                        d.tbN_GTD.Text = "ГТД-6"
+                        d.cmbKODD.SelectedIndex = d.cmbKODD.FindString("02_3")
+                        d.cmbPRIZ_POST.SelectedIndex = 0
+                        d.cmbKODS.SelectedIndex = d.cmbKODS.FindString("276")
+                        d.cmbVALP.Text = "840"
+                        d.tbSUMP.Text = "5"
+                        d.cmbVALK.Text = "840"
+                        d.tbSUMK.Text = "5"
+                        d.cmdAdd.PerformClick()
+                    End Sub)
+                frm.AddPD()
+                Assert.True(answers.Texts.Any(Function(t) t.Contains("добавлен")), String.Join(" | ", answers.Texts))
+            End Using
+            DocumentJobs.Handler(frm, "SPDContextMenuFilter_ItemClicked", frm.SPDContextMenuFilter, New ToolStripItemClickedEventArgs(frm.menuFilterAll))
+            Assert.Equal({spd}, Listed(frm.GridSPD, "SPR_ID"))
+            Assert.Equal(2, jobs.Rows("SPR_CONFIRM_SELECT_PD_181I", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Count(Function(r) Not IsDBNull(r("SPR_ID")) AndAlso CInt(r("SPR_ID")) = spd))
+
+            ' A document taken out of its certificate (9.7) is no certificate of the list; the list reloads.
+            Dim b = jobs.AddDocument(jobs.Rows("SPR_CONFIRM_SELECT_BY_ID", "@PD_ID", a).Rows(0)("PS_ID"), "ГТД-7", "10")
+            Dim pd = jobs.Open(Of FrmMDI_PD)(MDI.MDIForm.PD)
+            pd.Table.CurrentCell = CType(pd.Table, DataGridView).Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PD_ID").Value) = b).Cells("PD_ID")
+            jobs.Answering(Sub() pd.Exclude(), DialogResult.Yes)
+            frm = jobs.Open(Of FrmMDI_SPD)(MDI.MDIForm.SPD)
+            DocumentJobs.Handler(frm, "SPDContextMenuFilter_ItemClicked", frm.SPDContextMenuFilter, New ToolStripItemClickedEventArgs(frm.menuFilterAll))
+            Assert.Equal({spd}, Listed(frm.GridSPD, "SPR_ID"))
         End Using
     End Sub
 
