@@ -26,7 +26,7 @@ Public Class Jobs08_CurrencyOperationsTests
     End Sub
 
     <Fact>
-    Public Sub BrowseCertificates_ListsCertificatesAndTheOperationsOfTheCurrentOne() ' 8.2
+    Public Sub BrowseCertificates_ListsCertificatesAndTheOperationsOfTheCurrentOne() ' 8.2, 8.3 (one row per certificate)
         Using jobs As New DocumentJobs(db)
             Dim a = jobs.AddOperation("7", "10")
 
@@ -34,6 +34,31 @@ Public Class Jobs08_CurrencyOperationsTests
 
             Assert.Equal({CInt(jobs.Rows("SPR_VAL_OPR_SELECT_BY_ID", "@VO_ID", a).Rows(0)("SPR_ID"))}, Listed(frm.Table, "SPR_ID"))
             Assert.Equal({a}, Listed(frm.GridVO, "VO_ID"))
+
+            ' A second operation entered in the current certificate («Добавить операцию»): still one row for the certificate.
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmSPR_VAL_OPRD_181I)(
+                    Sub(d)
+                        d.cmbDIRECTION.SelectedIndex = d.cmbDIRECTION.FindString("1")
+                        d.tbN_UVED.Text = "8"
+                        d.tbD_UVED.Text = "01.04.2024"
+                        d.tbD_SPR.Text = "01.04.2024"
+                        d.cmbKODOP.SelectedIndex = d.cmbKODOP.FindStringExact("10100")
+                        d.cmbVALP.Text = "840"
+                        d.tbSUMP.Text = "5"
+                        d.cmbVALK.Text = "840"
+                        d.tbSUMK.Text = "5"
+                        d.tbN_DOG.Text = "К-7"
+                        d.tbD_DOG.Text = "10.01.2024"
+                        d.cmbPR_PRED_DOC.SelectedIndex = 4
+                        d.cmdAdd.PerformClick()
+                    End Sub)
+                frm.AddVO()
+                Assert.True(answers.Texts.Any(Function(t) t.Contains("добавлен")), String.Join(" | ", answers.Texts))
+            End Using
+            frm = jobs.Open(Of FrmMDI_SVO)(MDI.MDIForm.SVO)
+            Assert.Equal({CInt(jobs.Rows("SPR_VAL_OPR_SELECT_BY_ID", "@VO_ID", a).Rows(0)("SPR_ID"))}, Listed(frm.Table, "SPR_ID"))
+            Assert.Equal(2, Listed(frm.GridVO, "VO_ID").Count)
         End Using
     End Sub
 
