@@ -154,6 +154,12 @@ Friend Module Jobs
             Return CInt(cmd.Parameters(key).Value)
         End Using
     End Function
+
+    ''' <summary>A client as its card (FrmRESIDENT) saves it; the name the lists show is the database's.</summary>
+    Public Function SavedClient(connection As String, name As String) As Integer
+        Return Insert(connection, "RESIDENTS_INSERT", "@RESIDENT_ID", "@TELEX", "", "@TYPE", "U", "@PR_REZ", "R", "@NAMER", name, "@NAMER_S", "",
+                      "@INN", "", "@KSTR", "643", "@UID", BCCAS.Current.User.UID)
+    End Function
 End Module
 
 <Collection("Database")>

@@ -24,12 +24,6 @@ Public Class Jobs11_CalcReportsTests
         Next
     End Sub
 
-    ''' <summary>A client as its card (FrmRESIDENT) saves it; the name the lists show is the database's.</summary>
-    Private Function SavedClient(name As String) As Integer
-        Return Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@TELEX", "", "@TYPE", "U", "@PR_REZ", "R", "@NAMER", name, "@NAMER_S", "",
-                      "@INN", "", "@KSTR", "643", "@UID", BCCAS.Current.User.UID)
-    End Function
-
     ''' <summary>A payment of the client as its card (FrmOplataD) saves it, with the fields given.</summary>
     Private Sub Payment(client As Integer, ParamArray values As Object())
         Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", New Object() {"@RESIDENT_ID", client, "@NPP", 1, "@DIRECTION", 1, "@VALP", "840", "@PRIZ_138", "2"}.Concat(values).ToArray())
@@ -125,7 +119,7 @@ Public Class Jobs11_CalcReportsTests
     ' 11.24 PD entered more than once: with «< все >» clients, groups and UK the report lists the PD of all clients.
     <Fact>
     Public Sub DoublePD_ShowsThePDOfAllClients()
-        Dim client = SavedClient("ООО «Дубль»")
+        Dim client = SavedClient(db.ConnectionString(), "ООО «Дубль»")
         ' The PD as its card (FrmSPR_CONFIRMD) saves it, outside any UK.
         Rows(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@RESIDENT_ID", client, "@PS_ID", 0, "@SPR_ID", 1, "@NPP", 1, "@KODD", "01_3", "@DIRECTION", 1,
              "@D_PRED", #2/5/2026#, "@D_DOC", #2/2/2026#, "@N_GTD", "10702010/010226/0000333", "@SUMP", 100D, "@VALP", "840", "@SUMK", 100D,
@@ -186,7 +180,7 @@ Public Class Jobs11_CalcReportsTests
     ' 11.12 0409402 → export to MS Excel: the payments of the chosen operation codes are written to the workbook.
     <Fact>
     Public Sub F402ToExcel_WritesThePaymentsOfTheChosenCodes()
-        Dim client = SavedClient("ООО «Услуги»")
+        Dim client = SavedClient(db.ConnectionString(), "ООО «Услуги»")
         Payment(client, "@KODOP", "11100", "@SUMP", 777.25D, "@D_REFER", #3/10/2026#, "@F402_KODOP", "11100", "@KOD_VAL", "978", "@SUM_VAL", 777.25D, "@N_REFER", "ПП-402-1")
         Payment(client, "@KODOP", "10100", "@SUMP", 1D, "@D_REFER", #3/10/2026#, "@F402_KODOP", "10100", "@KOD_VAL", "978", "@SUM_VAL", 1D, "@N_REFER", "ПП-402-2")
         Dim folder = Path.Combine(Path.GetTempPath(), "F402_XL_" & Guid.NewGuid().ToString("N"))
@@ -227,8 +221,8 @@ Public Class Jobs11_CalcReportsTests
     ' its path kept in the settings.
     <Fact>
     Public Sub CurrencyOperationsDatabase_WritesTheClientsOperations()
-        Dim client = SavedClient("ООО «База ВО»")
-        Dim other = SavedClient("ООО «Чужой»")
+        Dim client = SavedClient(db.ConnectionString(), "ООО «База ВО»")
+        Dim other = SavedClient(db.ConnectionString(), "ООО «Чужой»")
         ' Each client's account as the account card (FrmEDIT_SCHET) saves it; the payment names the account by its id.
         For Each c In {New With {.ID = client, .N = "40702840100000000015", .Kodop = "11100"}, New With {.ID = other, .N = "40702840100000000099", .Kodop = "10100"}}
             Dim account = Insert(db.ConnectionString(), "SCHET_INSERT", "@SCHET_ID", "@RESIDENT_ID", c.ID, "@N_SCHET", c.N, "@D_OPEN", #1/15/2026#, "@KODV", "840", "@UID", BCCAS.Current.User.UID)
@@ -268,7 +262,7 @@ Public Class Jobs11_CalcReportsTests
     ' 11.37 Main information on an unregistered contract: the chosen client's contract reaches the report.
     <Fact>
     Public Sub UnregisteredContractReport_ShowsTheChosenContract()
-        Dim client = SavedClient("ООО «Без УК»")
+        Dim client = SavedClient(db.ConnectionString(), "ООО «Без УК»")
         Contract(client, "1", "НК-2026/5")
         Dim main = MainWindow()
         Using answers = New ModalAnswers().Answer(Of FrmDOGOVOR_NOUK_REPORT)(
@@ -395,7 +389,7 @@ Public Class Jobs11_CalcReportsTests
     ' section I details, with the period.
     <Fact>
     Public Sub F664Details_ShowsThePaymentsOfTheChosenCode()
-        Dim client = SavedClient("ООО «Детали»")
+        Dim client = SavedClient(db.ConnectionString(), "ООО «Детали»")
         Payment(client, "@KODOP", "11100", "@SUMP", 10D, "@D_REFER", #3/10/2026#, "@N_REFER", "ПП-664-11100")
         Payment(client, "@KODOP", "10100", "@SUMP", 10D, "@D_REFER", #3/10/2026#, "@N_REFER", "ПП-664-10100")
         Dim main = MainWindow()
@@ -535,7 +529,7 @@ Public Class Jobs11_CalcReportsTests
     ' their linked violations and documents (item 2: payments) are laid out in a workbook shown for each item.
     <Fact>
     Public Sub Violations173ToExcel_ListsTheClientsUK()
-        Dim client = SavedClient("ООО «Нарушения 173»")
+        Dim client = SavedClient(db.ConnectionString(), "ООО «Нарушения 173»")
         ' The UK as the UK card (FrmUK_Contract) registers it on a contract saved as its card saves it.
         Dim saved = Contract(client, "2", "ИМП-173")
         Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@NAMEB_OFORM", "АО «Банк»", "@D_PS", #2/1/2025#, "@N_PS", "25010173/1000/0000/2/1",

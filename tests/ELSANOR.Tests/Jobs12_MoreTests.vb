@@ -14,18 +14,12 @@ Public Class Jobs12_MoreTests
         Return data.Single().Rows.Cast(Of DataRow)()
     End Function
 
-    ''' <summary>A client as its card (FrmRESIDENT) saves it; the name the lists show is the database's.</summary>
-    Private Function SavedClient(name As String) As Integer
-        Return Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@TELEX", "", "@TYPE", "U", "@PR_REZ", "R", "@NAMER", name, "@NAMER_S", "",
-                      "@INN", "", "@KSTR", "643", "@UID", BCCAS.Current.User.UID)
-    End Function
-
     ''' <summary>
     ''' A client, its counterparty, its import contract with automatic prolongation and a UK on it, each as its card saves it
     ''' (FrmRESIDENT, FrmIn_PartnerD, FrmDOGOVOR_Contract, FrmUK_Contract); the UK's contract columns are the database's.
     ''' </summary>
     Private Function NewClientWithUk(name As String, nPS As String) As Integer()
-        Dim client = SavedClient(name)
+        Dim client = SavedClient(db.ConnectionString(), name)
         Dim partner = Insert(db.ConnectionString(), "IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", client, "@NAMEP", "Partner GmbH", "@KODS", "276", "@TYPE", "1")
         Dim contract = Rows(db.ConnectionString(), "DOGOVOR_INSERT", "@RESIDENT_ID", client, "@VID_KONTR", "2", "@PARTNER_ID", partner, "@N_KONTR", "К-" & nPS.Substring(0, 8),
                             "@D_KONTR", New Date(2026, 1, 15), "@PRIZ_PROLONG", "*", "@KVALK", "840", "@SUMK", 1000D, "@D_END", New Date(2026, 12, 31),
@@ -44,7 +38,7 @@ Public Class Jobs12_MoreTests
         ' A message of the informer's analysis about a client saved as its card saves it. Seeded: the messages are found by the
         ' database's own analysis (VK_INFORMER_UPDATE; verification.md section 4), which no window enters and the stand-in
         ' does not make; the names of its kinds and client are the database's and are not stored.
-        Dim client = SavedClient("ООО «Информер»")
+        Dim client = SavedClient(db.ConnectionString(), "ООО «Информер»")
         Rows(db.ConnectionString(), "VK_INFORMER_INSERT", "@INF_ID", id, "@RESIDENT_ID", client, "@MSG_TYPE", 2,
              "@DESCRIPTION", description, "@DOC_TYPE", "PS", "@STATUS", False)
         Dim listed = -1, left = -1

@@ -10,12 +10,6 @@ Public Class Jobs12_ToDoTests
         Me.db = db
     End Sub
 
-    ''' <summary>A client as its card (FrmRESIDENT) saves it; the name the lists show is the database's.</summary>
-    Private Function SavedClient(name As String) As Integer
-        Return Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@TELEX", "", "@TYPE", "U", "@PR_REZ", "R", "@NAMER", name, "@NAMER_S", "",
-                      "@INN", "", "@KSTR", "643", "@UID", BCCAS.Current.User.UID)
-    End Function
-
     ' 12.10-12.22 Every letter/notification generator is behind the licence option UVED_RUB_VAL: with the licence
     ' options empty each item stops at the program's own warning and opens no generator.
     <Fact>
@@ -57,7 +51,7 @@ Public Class Jobs12_ToDoTests
     ' selection and the report is handed to the viewer.
     <Fact>
     Public Sub Residents12MR_SavesTheSelectionAndShowsTheReport()
-        Dim resident = SavedClient("ООО «Мониторинг»")
+        Dim resident = SavedClient(db.ConnectionString(), "ООО «Мониторинг»")
         Dim main = MainWindow()
         Using answers = New ModalAnswers().Answer(Of FrmRESIDENTS_12MR)(
             Sub(f)
@@ -88,7 +82,7 @@ Public Class Jobs12_ToDoTests
     Public Sub NoticeJournal_ListsAndDeletesAll()
         ' A notice of a client's payment (client and payment as their cards save them), logged as the notice generator
         ' (FrmUVED_RUB, behind a licence option here) logs it; the client's and user's names are the database's.
-        Dim client = SavedClient("ООО «Журнал»")
+        Dim client = SavedClient(db.ConnectionString(), "ООО «Журнал»")
         Dim payment = Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@NPP", 1, "@DIRECTION", 1, "@KODOP", "10100",
                              "@VALP", "643", "@SUMP", 100D, "@D_REFER", Date.Today, "@N_REFER", "ПП-1", "@PRIZ_138", "2")
         Rows(db.ConnectionString(), "UVED_RUB_LOG_INSERT", "@RESIDENT_ID", client, "@OPL_ID", payment, "@UID", BCCAS.Current.User.UID,
@@ -153,7 +147,7 @@ Public Class Jobs12_ToDoTests
     ' 12.6 Контроль по 12-МР → Список ДТ с завышенной стоимостью: the chosen client goes to the report shown.
     <Fact>
     Public Sub DT12MR_ShowsTheReportForTheChosenClient()
-        Dim resident = SavedClient("ООО «Импорт»")
+        Dim resident = SavedClient(db.ConnectionString(), "ООО «Импорт»")
         Dim main = MainWindow()
         Using answers = New ModalAnswers().Answer(Of FrmDT_12MR)(
             Sub(f)
@@ -176,7 +170,7 @@ Public Class Jobs12_ToDoTests
     ' 12.8 Список контрактов, рекомендуемых к постановке на учёт: the client's contracts are shown in the report.
     <Fact>
     Public Sub ContractsForRegistration_ShowsTheClientsContracts()
-        Dim resident = SavedClient("ООО «Контракт»")
+        Dim resident = SavedClient(db.ConnectionString(), "ООО «Контракт»")
         ' The contract as its card (FrmDOGOVOR_Contract) saves it, with its counterparty as its card (FrmIn_PartnerD) saves it.
         Dim partner = Insert(db.ConnectionString(), "IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", resident, "@NAMEP", "Partner GmbH", "@KODS", "276", "@TYPE", "1")
         Rows(db.ConnectionString(), "DOGOVOR_INSERT", "@RESIDENT_ID", resident, "@VID_KONTR", "1", "@PARTNER_ID", partner, "@N_KONTR", "К-2026/77",
@@ -206,7 +200,7 @@ Public Class Jobs12_ToDoTests
     ' go to the warning report.
     <Fact>
     Public Sub Warning181_8_8_ShowsTheReportWithTheChosenTerm()
-        SavedClient("ООО «Срок»")
+        SavedClient(db.ConnectionString(), "ООО «Срок»")
         Dim main = MainWindow()
         Using answers = New ModalAnswers().Answer(Of FrmWARN_181_8_8)(
             Sub(f)
@@ -251,7 +245,7 @@ Public Class Jobs12_ToDoTests
     ' dates go to the warning report.
     <Fact>
     Public Sub Warning168T_ShowsTheReportForTheChosenLetter()
-        SavedClient("ООО «Письмо»")
+        SavedClient(db.ConnectionString(), "ООО «Письмо»")
         Dim main = MainWindow()
         Using answers = New ModalAnswers().Answer(Of FrmWARN_168T)(
             Sub(f)
