@@ -164,6 +164,7 @@ Public Class SqlStore
             If (name = "VID_KONTR_SELECT" OrElse name = "PS_SELECT") AndAlso passed.ContainsKey("TYPE") AndAlso Normal(passed("TYPE")) = "0" Then passed.Remove("TYPE")
             Dim narrow = NarrowedBy(name, info, passed)
             narrow = Unauthorised(narrow, passed)
+            narrow = Filtered(name, narrow, passed)
             ' UK_PERIODIC_GROUPS_DELETE: a UK's editors send its earlier registration records again in full, so all but its
             ' current (last) one are cleared first; so are a credit UK's tranches, repayments and loans.
             If name = "UK_PERIODIC_GROUPS_DELETE" AndAlso passed.ContainsKey("PS_ID") Then
@@ -1630,6 +1631,82 @@ Public Class SqlStore
     Private Shared Function Unauthorised(narrow As Func(Of Dictionary(Of String, Object), Boolean), passed As Dictionary(Of String, Object)) As Func(Of Dictionary(Of String, Object), Boolean)
         If Not passed.ContainsKey("FLAG_NO_AUTHORISE") OrElse Normal(passed("FLAG_NO_AUTHORISE")) <> "1" Then Return narrow
         Return Function(r) narrow(r) AndAlso TypeOf Cell(r, "D_AUTHORISE") Is DBNull
+    End Function
+
+    ''' <summary>The other filters the register lists and their filter windows pass that are no columns of the rows (issue 16,
+    ''' 1.25), applied to the stored rows and taken out of passed: @BLOCK_STATUS 1 the blocked authorised persons (BLOCK set),
+    ''' 0 the others; @FLAG_DOGOVOR, @FLAG_UK, @FLAG_SPD, @FLAG_KOR 1 the rows with a contract, a UK (a contract: a UK
+    ''' registered on it), a certificate, a correction, 0 those without; @FLAG_OTHER_DOCUMENT the payments identified on
+    ''' another document (N_KONTR, D_KONTR); @FLAG_DIRECTION 1 the credits (directions 1, 7, 8), -1 the debits (2, 9, 0);
+    ''' @FLAG_STATUS 1 the UK on register (no D_CLOSE), 0 those taken off; UK_SELECT_181 @TYPE 1 contracts, 2 credit
+    ''' agreements; the advanced payment filter's X_BEG..X_END ranges, X_LIST lists "A#B" (currencies by their first three
+    ''' characters), @FLAG_PRIZ_OUT 1 set, 2 not set, @TYPE_SCHET_ID the account's type, @NAMEP a part of the counterparty's
+    ''' name; PS_SELECT_FOR_PEREOF (16.2) leaves out the UK that already hold a change (UK_MOD) of @D_PS_MOD on the basis
+    ''' @PRIZ_PEREOF (the change about to be made, no columns of the UK), or of any basis from @FILTR_D_BEG to @FILTR_D_END.</summary>
+    Private Function Filtered(name As String, narrow As Func(Of Dictionary(Of String, Object), Boolean), passed As Dictionary(Of String, Object)) As Func(Of Dictionary(Of String, Object), Boolean)
+        If Not name.Contains("SELECT") Then Return narrow
+        Dim rules As New List(Of Func(Of Dictionary(Of String, Object), Boolean))
+        Dim take = Function(k As String) As String
+                       Dim v As Object = Nothing
+                       If Not passed.TryGetValue(k, v) Then Return Nothing
+                       passed.Remove(k)
+                       Return If(TypeOf v Is DBNull OrElse TdsType.ToText(v).Trim() = "", Nothing, Normal(v))
+                   End Function
+        Dim mods As Table = Nothing
+        If name = "PS_SELECT_FOR_PEREOF" Then
+            Dim changed = take("D_PS_MOD"), basis = take("PRIZ_PEREOF"), since = take("FILTR_D_BEG"), till = take("FILTR_D_END")
+            Dim day = Function(v As Object) TdsType.ToDate(v).Date
+            Dim done = New HashSet(Of String)(If(tables.TryGetValue("UK_MOD", mods), mods.Rows, New List(Of Dictionary(Of String, Object))).
+                Where(Function(m) Not TypeOf Cell(m, "D_PS_MOD") Is DBNull AndAlso
+                          ((changed IsNot Nothing AndAlso day(Cell(m, "D_PS_MOD")) = day(changed) AndAlso Normal(Cell(m, "PRIZ_PEREOF")) = If(basis, ChrW(0))) OrElse
+                           (since IsNot Nothing AndAlso day(Cell(m, "D_PS_MOD")) >= day(since) AndAlso (till Is Nothing OrElse day(Cell(m, "D_PS_MOD")) <= day(till))))).
+                Select(Function(m) Normal(Cell(m, "PS_ID"))))
+            rules.Add(Function(r) Not done.Contains(Normal(Cell(r, "PS_ID"))))
+        End If
+        Dim has = Function(r As Dictionary(Of String, Object), c As String) Not TypeOf Cell(r, c) Is DBNull AndAlso TdsType.ToText(Cell(r, c)).Trim() <> "" AndAlso Normal(Cell(r, c)) <> "0"
+        For Each f In {"BLOCK_STATUS:BLOCK", "FLAG_DOGOVOR:DOG_ID", "FLAG_UK:PS_ID", "FLAG_SPD:SPR_ID", "FLAG_KOR:KOR", "FLAG_STATUS:D_CLOSE"}
+            Dim column = f.Split(":"c)(1), v = take(f.Split(":"c)(0))
+            If v Is Nothing Then Continue For
+            Dim wanted = (v <> "0") Xor column = "D_CLOSE"
+            Dim ps As Table = Nothing
+            If column = "PS_ID" AndAlso name.StartsWith("DOGOVOR") AndAlso tables.TryGetValue("PS", ps) Then
+                Dim registered = New HashSet(Of String)(ps.Rows.Where(Function(x) has(x, "DOG_ID")).Select(Function(x) Normal(Cell(x, "DOG_ID"))))
+                rules.Add(Function(r) registered.Contains(Normal(Cell(r, "DOG_ID"))) = wanted)
+            Else
+                rules.Add(Function(r) has(r, column) = wanted)
+            End If
+        Next
+        Dim other = take("FLAG_OTHER_DOCUMENT"), direction = take("FLAG_DIRECTION")
+        If other IsNot Nothing Then rules.Add(Function(r) (has(r, "N_KONTR") OrElse has(r, "D_KONTR")) = (other <> "0"))
+        If direction IsNot Nothing Then rules.Add(Function(r) If(direction = "1", {"1", "7", "8"}, {"2", "9", "0"}).Contains(Normal(Cell(r, "DIRECTION"))))
+        If name = "UK_SELECT_181" Then
+            Dim kind = take("TYPE")
+            If kind IsNot Nothing AndAlso kind <> "0" Then rules.Add(Function(r) Normal(Value(r, "IS_CONTRACT")) = If(kind = "2", "0", "1"))
+        End If
+        If name.StartsWith("OPLATA_SELECT") Then
+            For Each k In passed.Keys.Where(Function(x) x.EndsWith("_BEG") OrElse x.EndsWith("_END") OrElse x.EndsWith("_LIST")).ToList()
+                Dim bound = passed(k), column = k.Substring(0, k.LastIndexOf("_"c))
+                passed.Remove(k)
+                If TypeOf bound Is DBNull OrElse TdsType.ToText(bound).Trim() = "" Then Continue For
+                If k.EndsWith("_LIST") Then
+                    Dim items = TdsType.ToText(bound).Split("#"c).Select(Function(x) Normal(x)).ToList()
+                    rules.Add(Function(r) items.Contains(Normal(Cell(r, column))) OrElse (column.StartsWith("VAL") AndAlso items.Contains(Normal(Left(TdsType.ToText(Cell(r, column)).Trim(), 3)))))
+                Else
+                    Dim upper = k.EndsWith("_END")
+                    rules.Add(Function(r)
+                                  Dim v = Cell(r, column)
+                                  If TypeOf v Is DBNull Then Return False
+                                  Dim c = If(TypeOf bound Is Date OrElse TypeOf v Is Date, TdsType.ToDate(v).Date.CompareTo(TdsType.ToDate(bound).Date), Amount(v).CompareTo(Amount(bound)))
+                                  Return If(upper, c <= 0, c >= 0)
+                              End Function)
+                End If
+            Next
+            Dim out = take("FLAG_PRIZ_OUT"), account = take("TYPE_SCHET_ID"), partner = take("NAMEP")
+            If out IsNot Nothing Then rules.Add(Function(r) has(r, "PRIZ_OUT") = (out = "1"))
+            If account IsNot Nothing Then rules.Add(Function(r) Normal(Lookup("SCHET", "SCHET_ID", Cell(r, "SCHET_ID"), "TYPE_SCHET_ID")) = account)
+            If partner IsNot Nothing Then rules.Add(Function(r) TdsType.ToText(Value(r, "NAMEP")).ToUpperInvariant().Contains(partner))
+        End If
+        Return Function(r) narrow(r) AndAlso rules.All(Function(x) x(r))
     End Function
 
     ''' <summary>Whether a kind of contract is a credit agreement's (its VID_KONTR row of TYPE 2).</summary>

@@ -1,0 +1,128 @@
+' Issue 16, 1.25: the filters of the register lists (their «Фильтр» menus and filter windows) that the database applies
+' and that are no columns of the rows, chosen in the program's own windows; each list narrows to the rows the filter names.
+
+<Collection("Database")>
+Public Class Db_FiltersTests
+    Private ReadOnly db As DatabaseFixture
+
+    Public Sub New(db As DatabaseFixture)
+        Me.db = db
+    End Sub
+
+    Private Shared Function Listed(frm As MDI.IMDI, column As String) As List(Of String)
+        Return CType(frm.Table, DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(column).Value)).OrderBy(Function(x) x).ToList()
+    End Function
+
+    Private Shared Sub Choose(frm As Form, menu As ContextMenuStrip, item As ToolStripItem, Optional handler As String = "DocumentsContextMenuFilter_ItemClicked")
+        DocumentJobs.Handler(frm, handler, menu, New ToolStripItemClickedEventArgs(item))
+    End Sub
+
+    <Fact>
+    Public Sub FilterBlocked_ListsTheBlockedOrTheOtherAuthorisedPersons() ' 4.7 on the client's authorised persons (@BLOCK_STATUS)
+        Using jobs As New DocumentJobs(db)
+            Dim frm = jobs.Open(Of FrmMDI_UPOLNOM_R)(MDI.MDIForm.UpolnomR)
+            For Each blocked In {False, True}
+                Using answers = New ModalAnswers().Answer(Of FrmEDIT_UPOLNOM_R)(Sub(f)
+                                                                                     f.tbFIO.Text = If(blocked, "Заблокированный", "Действующий")
+                                                                                     f.tbDOL.Text = "Директор"
+                                                                                     f.cbBLOCK.Checked = blocked
+                                                                                     f.btnSave.PerformClick()
+                                                                                 End Sub)
+                    frm.Add()
+                End Using
+            Next
+            Try
+                Choose(frm, frm.DocumentsContextMenuFilter, frm.menuFilterBlock)
+                Assert.Equal({"Заблокированный"}, Listed(frm, "FIO"))
+                Choose(frm, frm.DocumentsContextMenuFilter, frm.menuFilterNotBlock)
+                Assert.Equal({"Действующий"}, Listed(frm, "FIO"))
+            Finally
+                FrmMDI_UPOLNOM_R.Filter = FrmMDI_UPOLNOM_R.FilterUpolnomR.All
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FilterCreditAgreements_ListsOnlyTheCreditUk() ' 6.1 «Кредитные договоры» (@TYPE 2)
+        Using jobs As New DocumentJobs(db)
+            Dim contract = jobs.RegisterUK()
+            Dim credit = jobs.RegisterUK(credit:=True)
+            Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+            Try
+                Choose(frm, frm.DocumentsContextMenuFilter, frm.menuFilterCredit)
+                Assert.Equal({CStr(credit)}, Listed(frm, "PS_ID"))
+            Finally
+                FrmMDI_UK.Filter = FrmMDI_UK.FilterUK.All
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FilterDirectionAndAdvancedFilter_NarrowThePayments() ' 7.1 «Списание» (@FLAG_DIRECTION -1), «Расширенный фильтр» (sums)
+        Using jobs As New DocumentJobs(db)
+            Dim credited = jobs.AddPayment("100", "1")
+            Dim debited = jobs.AddPayment("10", "2")
+            Dim middle = jobs.AddPayment("50", "1")
+            Dim frm = jobs.Open(Of FrmMDI_OPLATA)(MDI.MDIForm.Oplata)
+            Try
+                Choose(frm, frm.DocumentsContextMenuFilter, frm.menuFilterDirectionOUT)
+                Assert.Equal({debited}, Jobs07_PaymentsTests.Listed(frm).ToArray())
+
+                Using answers = New ModalAnswers().Answer(Of FrmMDI_OPLATA_FILTER)(Sub(f)
+                                                                                        f.txtSUMP_C.Text = "40"
+                                                                                        f.txtSUMP_PO.Text = "60"
+                                                                                        f.btnOK.PerformClick()
+                                                                                    End Sub)
+                    Choose(frm, frm.DocumentsContextMenuFilter, frm.menuFilterAdvanced)
+                End Using
+                Assert.Equal({middle}, Jobs07_PaymentsTests.Listed(frm).ToArray())
+            Finally
+                FrmMDI_OPLATA.Filter = 0
+                FrmMDI_OPLATA_FILTER.pSUMP_C = ""
+                FrmMDI_OPLATA_FILTER.pSUMP_PO = ""
+            End Try
+        End Using
+    End Sub
+
+    ' 16.2 After the mass change the window's list of UK leaves out the one just changed on that date and basis (the
+    ' window's own warning: «УК, содержащие сведения о внесении изменений … уже исключены из списка»).
+    <Fact>
+    Public Sub MassChange_ListLeavesOutTheUkChangedOnThatDateAndBasis()
+        Dim name = "ООО «Переоформление " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@TYPE", "U")
+        Dim uk = Function(n As String) Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@NAMER", name, "@N_PS", n,
+                                              "@D_PS", New Date(2026, 2, 1), "@D_END", New Date(2026, 12, 31), "@PRIZ_138", "2")
+        Dim chosen = uk("26020031/1481/0000/2/1")
+        Dim kept = uk("26020032/1481/0000/2/1")
+        Dim listed As New List(Of Integer)
+        Dim protocols = gPathProtokol
+        Dim main = MainWindow()
+        Try
+            gPathProtokol = IO.Path.GetTempPath()
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmPereofAllPS)(
+                    Sub(f)
+                        f.rbPEREOF_OSN_p8_8.Checked = True
+                        f.tbD_PS_MOD.Text = Format(gBaseDate, "dd.MM.yyyy")
+                        f.tbD_END_NEW.Text = "31.12.2027"
+                        f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(name)
+                        f.gridPS.ChooseRow(f.gridPS.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PS_ID").Value) = chosen).Index, True)
+                        f.rbNotChange.Checked = True
+                        AddHandler f.btnPereof.EnabledChanged, Sub() answers.Yes = False
+                        Run(f, "btnPereof_Click")
+                        listed.AddRange(f.gridPS.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("PS_ID").Value)))
+                    End Sub)
+                Run(main, "mnuMassPereof_Click")
+                Assert.True(answers.Texts.Any(Function(t) t.Contains("Внесены изменения в 1 из 1 УК.")), String.Join(" | ", answers.Texts))
+            End Using
+            Assert.Equal({kept}, listed)
+        Finally
+            CloseMainWindow()
+            gPathProtokol = protocols
+            For Each f In IO.Directory.GetFiles(IO.Path.GetTempPath(), "Протокол массового внесения изменений от *.txt")
+                IO.File.Delete(f)
+            Next
+        End Try
+    End Sub
+
+End Class
