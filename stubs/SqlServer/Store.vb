@@ -1667,6 +1667,8 @@ Public Class SqlStore
         For Each f In {"BLOCK_STATUS:BLOCK", "FLAG_DOGOVOR:DOG_ID", "FLAG_UK:PS_ID", "FLAG_SPD:SPR_ID", "FLAG_KOR:KOR", "FLAG_STATUS:D_CLOSE"}
             Dim column = f.Split(":"c)(1), v = take(f.Split(":"c)(0))
             If v Is Nothing Then Continue For
+            ' A currency operation names its contract by number and date (N_DOG, D_DOG), not by DOG_ID.
+            If column = "DOG_ID" AndAlso name = "SPR_VAL_OPR_SELECT_VO" Then column = "N_DOG"
             Dim wanted = (v <> "0") Xor column = "D_CLOSE"
             Dim ps As Table = Nothing
             If column = "PS_ID" AndAlso name.StartsWith("DOGOVOR") AndAlso tables.TryGetValue("PS", ps) Then

@@ -84,6 +84,123 @@ Public Class Db_FiltersTests
         End Using
     End Sub
 
+    ''' <summary>A currency operation entered as DocumentJobs.AddOperation enters it, or without a contract (a note
+    ''' instead), or as a correction (kor); returns its certificate's SPR_ID.</summary>
+    Private Shared Function Operation(jobs As DocumentJobs, nUved As String, Optional contract As Boolean = True, Optional kor As Boolean = False) As String
+        Dim frm = jobs.Open(Of FrmMDI_VO)(MDI.MDIForm.VO)
+        Using answers = New ModalAnswers() With {.Yes = True}
+            answers.Answer(Of FrmSPR_VAL_OPRD_181I)(
+                Sub(d)
+                    d.tbD_PRED.Text = "02.04.2024"
+                    d.cmbDIRECTION.SelectedIndex = d.cmbDIRECTION.FindString("1")
+                    d.tbN_UVED.Text = nUved
+                    d.tbD_UVED.Text = "01.04.2024"
+                    d.tbD_SPR.Text = "01.04.2024"
+                    d.cmbKODOP.SelectedIndex = d.cmbKODOP.FindStringExact("10100")
+                    d.cmbVALP.Text = "840"
+                    d.tbSUMP.Text = "100"
+                    d.cmbVALK.Text = "840"
+                    d.tbSUMK.Text = "100"
+                    If contract Then d.tbN_DOG.Text = "К-7" : d.tbD_DOG.Text = "10.01.2024" Else d.tbPrim.Text = "Без контракта"
+                    d.cmbPR_PRED_DOC.SelectedIndex = 4
+                    If kor Then d.chkKOR.Checked = True : d.tbN_KOR.Text = "1" : d.tbD_IZM_FOR_KOR.Text = "01.04.2024"
+                    d.cmdAdd.PerformClick()
+                End Sub)
+            frm.Add("2")
+            Assert.True(answers.Texts.Any(Function(t) t.Contains("Справка добавлена.")), String.Join(" | ", answers.Texts))
+        End Using
+        Return CStr(jobs.Rows("SPR_VAL_OPR_SELECT_VO", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single(Function(r) CStr(r("N_UVED")) = nUved)("SPR_ID"))
+    End Function
+
+    <Fact>
+    Public Sub FilterOperationsByContract_ListsOnlyTheOperationsUnderAContract() ' 8.1 «ВО по контрактам: все» (@FLAG_DOGOVOR 1)
+        Using jobs As New DocumentJobs(db)
+            Operation(jobs, "У-1")
+            Operation(jobs, "У-2", contract:=False)
+            Dim frm = jobs.Open(Of FrmMDI_VO)(MDI.MDIForm.VO)
+            Try
+                Choose(frm, frm.DocumentsContextMenuFilter, frm.menuFilterContract)
+                Assert.Equal({"У-1"}, Listed(frm, "N_UVED"))
+            Finally
+                FrmMDI_VO.Filter = FrmMDI_VO.FilterVO.All
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FilterCorrectedOperationCertificates_ListsOnlyTheCorrected() ' 8.2 «Справки с корректировкой» (@FLAG_KOR 1)
+        Using jobs As New DocumentJobs(db)
+            Operation(jobs, "У-1")
+            Dim corrected = Operation(jobs, "У-2", kor:=True)
+            Dim frm = jobs.Open(Of FrmMDI_SVO)(MDI.MDIForm.SVO)
+            Try
+                Choose(frm, frm.SVOContextMenuFilter, frm.menuFilterKOR, "SVOContextMenuFilter_ItemClicked")
+                Assert.Equal({corrected}, Listed(frm, "SPR_ID"))
+            Finally
+                FrmMDI_SVO.Filter = FrmMDI_SVO.FilterSVO.All
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FilterDocumentsInOrOutOfCertificates_NarrowsThePd() ' 9.1 «ПД (не) включены в СПД» (@FLAG_SPD 1, 0)
+        Using jobs As New DocumentJobs(db)
+            Dim ps = jobs.RegisterUK()
+            jobs.AddDocument(ps, "А-1", "70")
+            Dim excluded = jobs.AddDocument(ps, "А-2", "30")
+            Dim frm = jobs.Open(Of FrmMDI_PD)(MDI.MDIForm.PD)
+            CType(frm.Table, BCCAS.Data.GridView).SetCurrentRow(New BCCAS.Data.PrimaryKey From {{"PD_ID", excluded}})
+            jobs.Answering(Sub() frm.Exclude(), DialogResult.Yes)
+            Try
+                Choose(frm, frm.DocumentsContextMenuFilter, frm.menuFilterOutSPD)
+                Assert.Equal({"А-2"}, Listed(frm, "N_GTD"))
+                Choose(frm, frm.DocumentsContextMenuFilter, frm.menuFilterInSPD)
+                Assert.Equal({"А-1"}, Listed(frm, "N_GTD"))
+            Finally
+                FrmMDI_PD.Filter = FrmMDI_PD.FilterPD.All
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FilterCorrectedDocumentCertificates_ListsOnlyTheCorrected() ' 9.2 «Справки с корректировкой» (@FLAG_KOR 1)
+        Using jobs As New DocumentJobs(db)
+            Dim ps = jobs.RegisterUK()
+            jobs.AddDocument(ps, "А-1", "70")
+            Dim frm = jobs.Open(Of FrmMDI_SPD)(MDI.MDIForm.SPD)
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmSPR_CONFIRMD_181I)(
+                    Sub(d)
+                        d.cmbUK.SelectedValue = ps
+                        d.tbD_PRED.Text = "02.05.2024"
+                        d.tbD_DOC.Text = "01.05.2024"
+                        d.tbN_GTD.Text = "А-2"
+                        d.cmbKODD.SelectedIndex = d.cmbKODD.FindString("02_3")
+                        d.cmbPRIZ_POST.SelectedIndex = 0
+                        d.cmbKODS.SelectedIndex = d.cmbKODS.FindString("276")
+                        d.cmbVALP.Text = "840"
+                        d.tbSUMP.Text = "30"
+                        d.cmbVALK.Text = "840"
+                        d.tbSUMK.Text = "30"
+                        d.chkKOR.Checked = True
+                        d.tbN_KOR.Text = "1"
+                        d.tbD_SPR_PREV.Text = "01.05.2024"
+                        d.tbD_IZM_FOR_KOR.Text = "01.05.2024"
+                        d.cmdAdd.PerformClick()
+                    End Sub)
+                frm.Add("2")
+                Assert.True(answers.Texts.Any(Function(t) t.Contains("Справка добавлена.")), String.Join(" | ", answers.Texts))
+            End Using
+            Dim corrected = CStr(jobs.Rows("SPR_CONFIRM_SELECT_PD_181I", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single(Function(r) CStr(r("N_GTD")) = "А-2")("SPR_ID"))
+            Try
+                Choose(frm, frm.SPDContextMenuFilter, frm.menuFilterKOR, "SPDContextMenuFilter_ItemClicked")
+                Assert.Equal({corrected}, Listed(frm, "SPR_ID"))
+            Finally
+                FrmMDI_SPD.Filter = FrmMDI_SPD.FilterSPD.All
+            End Try
+        End Using
+    End Sub
+
     ' 16.2 After the mass change the window's list of UK leaves out the one just changed on that date and basis (the
     ' window's own warning: «УК, содержащие сведения о внесении изменений … уже исключены из списка»).
     <Fact>
