@@ -202,16 +202,17 @@ Public Class Db_FiltersTests
     End Sub
 
     ' 16.2 After the mass change the window's list of UK leaves out the one just changed on that date and basis (the
-    ' window's own warning: «УК, содержащие сведения о внесении изменений … уже исключены из списка»).
+    ' window's own warning: «УК, содержащие сведения о внесении изменений … уже исключены из списка»); for another date
+    ' it is listed again, until «Отбор УК» leaves out the UK changed within a period that holds the change.
     <Fact>
-    Public Sub MassChange_ListLeavesOutTheUkChangedOnThatDateAndBasis()
+    Public Sub MassChange_ListLeavesOutTheUkAlreadyChanged()
         Dim name = "ООО «Переоформление " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
         Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@TYPE", "U")
         Dim uk = Function(n As String) Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@NAMER", name, "@N_PS", n,
                                               "@D_PS", New Date(2026, 2, 1), "@D_END", New Date(2026, 12, 31), "@PRIZ_138", "2")
         Dim chosen = uk("26020031/1481/0000/2/1")
         Dim kept = uk("26020032/1481/0000/2/1")
-        Dim listed As New List(Of Integer)
+        Dim listed As New List(Of Integer), relisted As New List(Of Integer), filtered As New List(Of Integer)
         Dim protocols = gPathProtokol
         Dim main = MainWindow()
         Try
@@ -225,14 +226,31 @@ Public Class Db_FiltersTests
                         f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(name)
                         f.gridPS.ChooseRow(f.gridPS.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PS_ID").Value) = chosen).Index, True)
                         f.rbNotChange.Checked = True
-                        AddHandler f.btnPereof.EnabledChanged, Sub() answers.Yes = False
+                        Dim noMore As EventHandler = Sub() answers.Yes = False
+                        AddHandler f.btnPereof.EnabledChanged, noMore
                         Run(f, "btnPereof_Click")
-                        listed.AddRange(f.gridPS.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("PS_ID").Value)))
+                        RemoveHandler f.btnPereof.EnabledChanged, noMore
+                        Dim ids = Function() f.gridPS.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("PS_ID").Value)).OrderBy(Function(x) x)
+                        listed.AddRange(ids())
+                        f.tbD_PS_MOD.Text = Format(gBaseDate.AddDays(-1), "dd.MM.yyyy")
+                        Run(f, "tbD_PS_MOD_Leave")
+                        relisted.AddRange(ids())
+                        answers.Yes = True
+                        Run(f, "btnFiltr_Click")
+                        filtered.AddRange(ids())
+                    End Sub)
+                answers.Answer(Of FrmPereofAllPSFiltr)(
+                    Sub(f)
+                        f.tbFILTR_D_BEG.Text = Format(gBaseDate.AddDays(-10), "dd.MM.yyyy")
+                        f.tbFILTR_D_END.Text = Format(gBaseDate, "dd.MM.yyyy")
+                        f.btnOK.PerformClick()
                     End Sub)
                 Run(main, "mnuMassPereof_Click")
                 Assert.True(answers.Texts.Any(Function(t) t.Contains("Внесены изменения в 1 из 1 УК.")), String.Join(" | ", answers.Texts))
             End Using
             Assert.Equal({kept}, listed)
+            Assert.Equal({chosen, kept}, relisted)
+            Assert.Equal({kept}, filtered)
         Finally
             CloseMainWindow()
             gPathProtokol = protocols
