@@ -131,6 +131,8 @@ Public Class SqlStore
             If formed IsNot Nothing Then Return formed
             Dim totals = ListTotals(name, args)
             If totals IsNot Nothing Then Return totals
+            Dim details = F665Details(name, args)
+            If details IsNot Nothing Then Return details
             If name = "VK_INFORMER_UPDATE" OrElse name = "VK_INFORMER_GET_UPDATE_RESULTS" Then Return InformerAnalysis(name, args)
             If name = "TUNER_PATH_SAVE" OrElse name = "TUNER_PATH_SAVE_ALL_BANKS" OrElse name = "TUNER_PATH_SELECT_BY_NAME" Then Return TunerPath(name, args)
             If name = "GRAFIC_FILES_LIST_CHANGE_TYPE_SAVE" OrElse name = "GRAFIC_FILES_CHANGE_TYPE_SAVE" Then Return ChangeTypeSave(name, args)
@@ -1273,6 +1275,74 @@ Public Class SqlStore
                 End Select
             Next
             rs.Rows.Add(row.ToArray())
+        Next
+        Dim res As New CallResult()
+        res.Sets.Add(rs)
+        Return res
+    End Function
+
+    ''' <summary>The calculation details of 0409665 (11.2), drawn from the rows kept. F665_DETAILS_LIST_PS: the bank's UK of the
+    ''' month @YEAR/@MONTH (registered, D_PS, by its end and not deregistered, D_CLOSE, before its start), by number.
+    ''' F665_3_S&lt;graph&gt;_ALL: the rows a graph of the form is drawn from, for the bank, the user's network number and the
+    ''' period @D_BEG-@D_END: a graph of section 1 the UK of contracts of the period, of section 2 those of credit agreements
+    ''' (the kind digit of N_PS; the graph list's types 1 and 5/6 split them so), of the UK @N_PS and contract currency @VAL
+    ''' when given; 3100 the payments under those UK made in the period (of @KODOP, @DIRECTION, currency @VAL paid or of the
+    ''' contract), 3200 their PD dated in the period (of @KODD, @VAL). The graph's own figure (column S&lt;graph&gt;) is the
+    ''' database's calculation, not kept here: NULL. Section 4 (no UK, no currency asked) names no rows in src: none.</summary>
+    Private Function F665Details(name As String, args As List(Of SqlArg)) As CallResult
+        Dim graph = Text.RegularExpressions.Regex.Match(name, "^F665_3_S(\d{4})_ALL$")
+        If name <> "F665_DETAILS_LIST_PS" AndAlso Not graph.Success Then Return Nothing
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#") AndAlso Not a.IsOutput).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim given = Function(k As String) passed.ContainsKey(k) AndAlso Not TypeOf passed(k) Is DBNull AndAlso TdsType.ToText(passed(k)).Trim() <> ""
+        Dim first = Date.MinValue, last = Date.MaxValue
+        If Not graph.Success Then
+            first = New Date(CInt(TdsType.ToText(passed("YEAR"))), CInt(TdsType.ToText(passed("MONTH"))), 1) : last = first.AddMonths(1).AddDays(-1)
+        Else
+            If given("D_BEG") Then first = TdsType.ToDate(passed("D_BEG")).Date
+            If given("D_END") Then last = TdsType.ToDate(passed("D_END")).Date
+        End If
+        Dim within = Function(v As Object) TypeOf v Is Date AndAlso CDate(v).Date >= first AndAlso CDate(v).Date <= last
+        Dim ofUser As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+        For Each k In {"BANK_ID", "NSET", "N_PS"}
+            If passed.ContainsKey(k) Then ofUser(k) = passed(k)
+        Next
+        Dim uk As Table = Nothing
+        If Not tables.TryGetValue("PS", uk) Then uk = New Table()
+        Dim kind = Function(r As Dictionary(Of String, Object)) Mid(TdsType.ToText(Cell(r, "N_PS")), 20, 1)
+        Dim section = If(graph.Success, graph.Groups(1).Value.Substring(0, 1), "")
+        Dim uks = uk.Rows.Where(Function(r) Matches(r, ofUser, uk) AndAlso TypeOf Cell(r, "D_PS") Is Date AndAlso CDate(Cell(r, "D_PS")).Date <= last AndAlso
+                                            (Not TypeOf Cell(r, "D_CLOSE") Is Date OrElse CDate(Cell(r, "D_CLOSE")).Date >= first) AndAlso
+                                            (section <> "1" OrElse (kind(r) <> "" AndAlso "12349".Contains(kind(r)))) AndAlso
+                                            (section <> "2" OrElse (kind(r) <> "" AndAlso "56".Contains(kind(r)))) AndAlso
+                                            (section = "3" OrElse Not given("VAL") OrElse Normal(Value(r, "KVALK")) = Normal(passed("VAL")))).
+                                OrderBy(Function(r) TdsType.ToText(Cell(r, "N_PS")), StringComparer.Ordinal).ToList()
+        Dim rs As New ResultSet()
+        Dim rows As IEnumerable(Of Dictionary(Of String, Object)) = uks
+        Select Case If(graph.Success, graph.Groups(1).Value, "")
+            Case ""
+                rs.Columns.AddRange({"N_PS", "RESIDENT_ID", "PS_ID"})
+            Case "3100", "3200"
+                Dim payments = graph.Groups(1).Value = "3100"
+                Dim t As Table = Nothing
+                If Not tables.TryGetValue(If(payments, "OPLATA", "SPR_CONFIRM"), t) Then t = New Table()
+                Dim asked As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+                For Each k In If(payments, {"KODOP", "DIRECTION"}, {"KODD"})
+                    If passed.ContainsKey(k) Then asked(k) = passed(k)
+                Next
+                Dim ids = uks.Select(Function(r) Normal(Cell(r, "PS_ID"))).ToList()
+                rows = t.Rows.Where(Function(r) ids.Contains(Normal(Cell(r, "PS_ID"))) AndAlso (payments OrElse Not TypeOf Cell(r, "PD_ID") Is DBNull) AndAlso
+                                                within(Cell(r, If(payments, "D_REFER", "D_DOC"))) AndAlso Matches(r, asked, t) AndAlso
+                                                (Not given("VAL") OrElse {"VALP", "VALK"}.Any(Function(c) Normal(Cell(r, c)) = Normal(passed("VAL"))))).ToList()
+                rs.Columns.AddRange(If(payments, {"N_PS", "NAMER", "D_REFER", "DIRECTION", "KODOP", "VALP", "SUMP", "VALK", "SUMK"},
+                                                 {"N_PS", "NAMER", "N_GTD", "D_DOC", "KODD", "VALP", "SUMP", "VALK", "SUMK"}))
+            Case Else
+                If section <> "1" AndAlso section <> "2" Then rows = {}
+                rs.Columns.AddRange({"N_PS", "NAMER", "D_PS", "D_CLOSE", "KVALK", "SUMK", "S" & graph.Groups(1).Value})
+        End Select
+        For Each r In rows
+            rs.Rows.Add(rs.Columns.Select(Function(c) If(c = "NAMER", Lookup("RESIDENTS", "RESIDENT_ID", Cell(r, "RESIDENT_ID"), "NAMER"),
+                                                      If(c = "N_PS" AndAlso section = "3", Lookup("PS", "PS_ID", Cell(r, "PS_ID"), "N_PS"),
+                                                      If(c = "S" & graph.Groups(1).Value, DBNull.Value, Value(r, c))))).ToArray())
         Next
         Dim res As New CallResult()
         res.Sets.Add(rs)

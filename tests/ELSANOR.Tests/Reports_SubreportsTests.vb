@@ -91,6 +91,44 @@ Public Class Reports_SubreportsTests
         End Try
     End Sub
 
+    ' 6.2 then 11.2: a contract registered (UK) through the UK card, then Форма 0409665 → «Подробности расчёта» for the
+    ' month of its registration, that UK chosen and line 1010 ticked: the section 1 details list the UK in the subreport
+    ' «1010» (not in section 2's «2010»); the graph's figure is the database's calculation, not kept (empty).
+    <Fact>
+    Public Sub F665Details_ListTheUkOfTheGraphInItsSubreport()
+        Dim shown As String = Nothing, nPS As String
+        ReadBCCASSET()
+        Using jobs As New DocumentJobs(db)
+            Dim ps = jobs.RegisterUK()
+            nPS = CStr(jobs.Rows("UK_SELECT", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single(Function(r) CInt(r("PS_ID")) = ps)("N_PS")).Trim()
+            Dim registered = CDate(jobs.Rows("PS_SELECT_BY_ID", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", ps).Rows(0)("D_PS"))
+            Try
+                Using answers = New ModalAnswers().
+                    Answer(Of Frm665DetailsCalc)(
+                        Sub(f)
+                            f.cmbYear.SelectedItem = registered.Year.ToString()
+                            f.cmbMonth.SelectedIndex = registered.Month - 1
+                            f.cmbPS.SelectedIndex = f.cmbPS.FindStringExact(nPS)
+                            f.ChkListGrafs.SetItemChecked(f.ChkListGrafs.Items.IndexOf("Строка 1010"), True)
+                            f.btnRun.PerformClick()
+                            Dim viewer = DirectCast(GetType(FrmReportViewer).GetField("Viewer", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), CrystalDecisions.Windows.Forms.CrystalReportViewer)
+                            shown = viewer.Controls(0).Text
+                        End Sub).
+                    Answer(Of Frm665_2018)(Sub(f) f.btnDetails.PerformClick())
+                    answers.Yes = True
+                    Run(FFrmMain, "mnuF665_Click")
+                End Using
+            Finally
+                For Each f In Application.OpenForms.OfType(Of FrmReportViewer)().ToList()
+                    f.Dispose()
+                Next
+            End Try
+        End Using
+        Dim graph = Part(shown, "--- 1010 ---", "--- ")
+        Assert.Contains(nPS, graph)
+        Assert.Contains("ООО «Документы»", graph)
+    End Sub
+
     ' Every report class the program fills by subreport name, with the names its FrmReportViewer.Print_ routine
     ' looks up (the layouts' subreports).
     Private Shared ReadOnly Layouts As (Classes As Type(), Names As String())() = {
