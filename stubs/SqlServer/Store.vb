@@ -1233,9 +1233,14 @@ Public Class SqlStore
     ''' @TYPE_35 is the list's @TYPE, @N_PS the UK of that number). A column *_VALP sums SUMP of the rows paid in the
     ''' currency, any other SUMK of those whose contract is in it; NACH_ the credits (directions 1, 7, 8, as the payment
     ''' card pairs them), SPIS_ the debits (2, 9, 0), RAZN_ credits less debits, SUMMA_ all, KOL_ counts the rows.
-    ''' OTCHET_SPR_CONFIRM_ITOGI's @PR_NOT_CALC '*' leaves out the PD marked not to be calculated. No rows, no currency.</summary>
+    ''' OTCHET_SPR_CONFIRM_ITOGI's @PR_NOT_CALC '*' leaves out the PD marked not to be calculated. No rows, no currency.
+    ''' The UK reports' totals CRP_&lt;list&gt;_ITOG sum so the rows of CRP_&lt;list&gt; (a UK's payments, its PD), _ITOG_0105 and
+    ''' _ITOG_1014 those of PD codes 01 to 05 and 10 to 14.</summary>
     Private Function ListTotals(name As String, args As List(Of SqlArg)) As CallResult
         Dim list = If(name = "ITOGI_OPLATA", "OPLATA_SELECT_FOR_OTCHET", If(name = "OTCHET_SPR_CONFIRM_ITOGI", "SPR_CONFIRM_SELECT_PD_OTCHET", If(name = "OTCHET_PS_ITOGI", "OTCHET_PS", Nothing)))
+        ' A UK report's totals CRP_<list>_ITOG[_<from><to>]: of the rows of CRP_<list>, those of PD codes from..to (the 01-05, 10-14 of the VBK's section III).
+        Dim codes = Text.RegularExpressions.Regex.Match(name, "^(CRP_\w+?)_ITOG(?:_(\d\d)(\d\d))?$")
+        If list Is Nothing AndAlso codes.Success Then list = codes.Groups(1).Value
         If list Is Nothing OrElse Not procs.ContainsKey(name) Then Return Nothing
         Dim notCalc = args.FirstOrDefault(Function(a) a.Name.Equals("PR_NOT_CALC", StringComparison.OrdinalIgnoreCase))
         Dim listArgs As New List(Of SqlArg)
@@ -1252,7 +1257,10 @@ Public Class SqlStore
         Dim listed = [Call](list, listArgs).Sets(0)
         Dim at = Function(r As Object(), c As String) If(listed.Columns.IndexOf(c) >= 0, r(listed.Columns.IndexOf(c)), DBNull.Value)
         Dim valk = Function(r As Object()) If(TypeOf at(r, "VALK") Is DBNull, at(r, "KVALK"), at(r, "VALK"))
-        Dim rows = listed.Rows.Where(Function(r) notCalc Is Nothing OrElse TypeOf notCalc.Value Is DBNull OrElse Normal(at(r, "PR_NOT_CALC")) <> Normal(notCalc.Value)).ToList()
+        Dim rows = listed.Rows.Where(Function(r) notCalc Is Nothing OrElse TypeOf notCalc.Value Is DBNull OrElse Normal(at(r, "PR_NOT_CALC")) <> Normal(notCalc.Value)).
+                           Where(Function(r) Not codes.Groups(2).Success OrElse (TdsType.ToText(at(r, "KODD")).Trim().Length >= 2 AndAlso
+                                 String.CompareOrdinal(TdsType.ToText(at(r, "KODD")).Trim().Substring(0, 2), codes.Groups(2).Value) >= 0 AndAlso
+                                 String.CompareOrdinal(TdsType.ToText(at(r, "KODD")).Trim().Substring(0, 2), codes.Groups(3).Value) <= 0)).ToList()
         Dim currencies = rows.SelectMany(Function(r) {at(r, "VALP"), valk(r)}).Select(Function(v) If(TypeOf v Is DBNull, "", TdsType.ToText(v).Trim())).
                              Where(Function(v) v <> "").Distinct().OrderBy(Function(v) v, StringComparer.Ordinal).ToList()
         Dim credit As Func(Of Object(), Boolean) = Function(r) {"1", "7", "8"}.Contains(Normal(at(r, "DIRECTION")))

@@ -87,4 +87,35 @@ Public Class Reports_TotalsTests
         Assert.Equal({70D, 0D, 70D, 70D, 0D, 70D}, sums("978"))
     End Sub
 
+    ' 6.2, 7.1 then 6.12: a contract registered (UK) through its card, two payments under it entered through the payment
+    ' card (150 USD credited, 40 debited) and the UK's «Основная информация» viewed from the UK list: its subreports list
+    ' the UK's payments, and «Информация о зачислениях» totals them per currency: credited, debited, their difference.
+    <Fact>
+    Public Sub UkReport_TotalsSumTheUksPayments()
+        Dim shown As String
+        ReadBCCASSET()
+        Using jobs As New DocumentJobs(db)
+            Dim ps = jobs.RegisterUK()
+            Dim nPS = CStr(jobs.Rows("UK_SELECT", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single(Function(r) CInt(r("PS_ID")) = ps)("N_PS")).Trim()
+            jobs.AddPayment("150", nPS:=nPS)
+            jobs.AddPayment("40", direction:="2", nPS:=nPS)
+            Dim list = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+            Try
+                jobs.Answering(Sub() list.ViewReportMain())
+                Dim viewer = DirectCast(GetType(FrmReportViewer).GetField("Viewer", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), Control)
+                shown = viewer.Controls(0).Text
+            Finally
+                For Each f In Application.OpenForms.OfType(Of FrmReportViewer)().ToList()
+                    f.Dispose()
+                Next
+            End Try
+            Assert.True(jobs.Messages.Count = 0, String.Join(" | ", jobs.Messages))
+        End Using
+        Dim part = Function(mark As String) shown.Substring(shown.IndexOf("--- " & mark & " ---", StringComparison.Ordinal)).Split({vbCrLf, vbLf}, StringSplitOptions.None).
+                                                   Skip(1).TakeWhile(Function(l) Not l.StartsWith("--- ")).Select(Function(l) l.Split("|"c).Select(Function(c) c.Trim()).ToArray()).ToList()
+        Assert.Equal(2, part("Зачисления").Where(Function(l) l.Length > 1 AndAlso l.Contains("10100")).Count())
+        Dim totals = part("Информация о зачислениях").Where(Function(l) l(0) = "840").Single()
+        Assert.Equal({150D, 40D, 110D, 150D, 40D, 110D}, totals.Skip(1).Select(Function(c) Decimal.Parse(c, Globalization.CultureInfo.CurrentCulture)).ToArray())
+    End Sub
+
 End Class
