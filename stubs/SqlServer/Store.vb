@@ -133,6 +133,7 @@ Public Class SqlStore
             If totals IsNot Nothing Then Return totals
             Dim details = F665Details(name, args)
             If details IsNot Nothing Then Return details
+            If name = "CRP_LIST_CONFIRM_PLUS" OrElse name = "CRP_LIST_CONFIRM_MINUS" Then Return DocumentsBySide(name, args)
             If name = "VK_INFORMER_UPDATE" OrElse name = "VK_INFORMER_GET_UPDATE_RESULTS" Then Return InformerAnalysis(name, args)
             If name = "TUNER_PATH_SAVE" OrElse name = "TUNER_PATH_SAVE_ALL_BANKS" OrElse name = "TUNER_PATH_SELECT_BY_NAME" Then Return TunerPath(name, args)
             If name = "GRAFIC_FILES_LIST_CHANGE_TYPE_SAVE" OrElse name = "GRAFIC_FILES_CHANGE_TYPE_SAVE" Then Return ChangeTypeSave(name, args)
@@ -1286,6 +1287,16 @@ Public Class SqlStore
         Next
         Dim res As New CallResult()
         res.Sets.Add(rs)
+        Return res
+    End Function
+
+    ''' <summary>CRP_LIST_CONFIRM_PLUS / _MINUS, the UK report's PD lists: the UK's PD (as CRP_VBK_CONFIRM lists them) whose sign of
+    ''' delivery PRIZ_POST is, as the PD card names it, the non-resident's performance (3, 4: the resident's obligations grow) /
+    ''' the resident's (1, 2: the non-resident's grow).</summary>
+    Private Function DocumentsBySide(name As String, args As List(Of SqlArg)) As CallResult
+        Dim res = [Call]("CRP_VBK_CONFIRM", args)
+        Dim sign = res.Sets(0).Columns.IndexOf("PRIZ_POST")
+        res.Sets(0).Rows.RemoveAll(Function(r) sign < 0 OrElse Not If(name.EndsWith("_PLUS"), {"3", "4"}, {"1", "2"}).Contains(Normal(r(sign))))
         Return res
     End Function
 

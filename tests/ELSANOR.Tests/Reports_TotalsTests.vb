@@ -87,18 +87,20 @@ Public Class Reports_TotalsTests
         Assert.Equal({70D, 0D, 70D, 70D, 0D, 70D}, sums("978"))
     End Sub
 
-    ' 6.2, 7.1 then 6.12: a contract registered (UK) through its card, two payments under it entered through the payment
-    ' card (150 USD credited, 40 debited) and the UK's «Основная информация» viewed from the UK list: its subreports list
-    ' the UK's payments, and «Информация о зачислениях» totals them per currency: credited, debited, their difference.
+    ' 6.2, 7.1, 9.1 then 6.12: a contract registered (UK) through its card, two payments under it entered through the payment
+    ' card (150 USD credited, 40 debited), a PD of the resident's delivery (sign 1) through the PD card, and the UK's
+    ' «Основная информация» viewed from the UK list: its subreports list the UK's payments and PD by side, and their
+    ' «Информация о …» subreports total them per currency (payments: credited, debited, their difference).
     <Fact>
-    Public Sub UkReport_TotalsSumTheUksPayments()
-        Dim shown As String
+    Public Sub UkReport_TotalsSumTheUksPaymentsAndDocuments()
+        Dim shown As String, ps As Integer
         ReadBCCASSET()
         Using jobs As New DocumentJobs(db)
-            Dim ps = jobs.RegisterUK()
+            ps = jobs.RegisterUK()
             Dim nPS = CStr(jobs.Rows("UK_SELECT", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single(Function(r) CInt(r("PS_ID")) = ps)("N_PS")).Trim()
             jobs.AddPayment("150", nPS:=nPS)
             jobs.AddPayment("40", direction:="2", nPS:=nPS)
+            jobs.AddDocument(ps, "ДТ-" & ps, "300")
             Dim list = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
             Try
                 jobs.Answering(Sub() list.ViewReportMain())
@@ -116,6 +118,10 @@ Public Class Reports_TotalsTests
         Assert.Equal(2, part("Зачисления").Where(Function(l) l.Length > 1 AndAlso l.Contains("10100")).Count())
         Dim totals = part("Информация о зачислениях").Where(Function(l) l(0) = "840").Single()
         Assert.Equal({150D, 40D, 110D, 150D, 40D, 110D}, totals.Skip(1).Select(Function(c) Decimal.Parse(c, Globalization.CultureInfo.CurrentCulture)).ToArray())
+        Assert.Equal(1, part("ПД, увеличивающие обязательства нерезидента и уменьшающие обязательства резидента").Where(Function(l) l.Contains("ДТ-" & ps)).Count())
+        Dim documents = part("Информация о ПД, увеличивающим обязательства нерезидента и уменьшающим обязательства резидента").Where(Function(l) l(0) = "840").Single()
+        Assert.Equal({300D, 300D}, documents.Skip(1).Select(Function(c) Decimal.Parse(c, Globalization.CultureInfo.CurrentCulture)).ToArray())
+        Assert.Empty(part("Информация о ПД, увеличивающим обязательства резидента и уменьшающим обязательства нерезидента").Where(Function(l) l(0) = "840"))
     End Sub
 
 End Class
