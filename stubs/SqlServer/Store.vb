@@ -125,6 +125,7 @@ Public Class SqlStore
             If name = "P788_QUERY_MAKE" OrElse name = "P788_ES_MAKE" Then Return DtMessage(name, args)
             If Text.RegularExpressions.Regex.IsMatch(name, "^F664_4_R\d_EXPORT") AndAlso procs.ContainsKey(name) AndAlso procs(name).Table = "" Then Return FiguresNotKept(procs(name))
             If name = "VBK_LIST_TO_CB_S102" Then Return ClosedUksToSend(args)
+            If name = "VIOLATIONS_CHECK_RESIDENTS_TYPE" Then Return ClientsWithoutTypeOrResidence(args)
             ' A VBK logged as sent to the Bank of Russia is stamped with the time it was logged.
             If name = "SEND_LOG_VBK_4212U_INSERT" AndAlso Not args.Any(Function(a) a.Name.Equals("D_SEND", StringComparison.OrdinalIgnoreCase)) Then args.Add(New SqlArg With {.Name = "D_SEND", .Value = Now})
             Dim formed = FormedReport(name, args)
@@ -2182,5 +2183,26 @@ Public Class SqlStore
         Dim seen As New HashSet(Of String)
         rs.Rows.RemoveAll(Function(r) TypeOf r(i) Is DBNull OrElse Not seen.Add(Normal(r(i))))
     End Sub
+
+    ''' <summary>VIOLATIONS_CHECK_RESIDENTS_TYPE (the 173-FZ warning's check, FrmWARN_173_19_1): the bank's clients
+    ''' (@BANK_ID; a NULL bank is the one bank's) of the user's net number (@NSET; 000 or none sees all) whose type of
+    ''' client (TYPE, named in TYPES_RESIDENTS) or residence (PR_REZ R/N) is not filled; none when all are.</summary>
+    Private Function ClientsWithoutTypeOrResidence(args As List(Of SqlArg)) As CallResult
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim clients As Table = Nothing
+        If Not tables.TryGetValue("RESIDENTS", clients) Then clients = New Table()
+        Dim bank = If(passed.ContainsKey("BANK_ID"), Normal(passed("BANK_ID")), ChrW(0))
+        Dim nset = If(passed.ContainsKey("NSET"), TdsType.ToText(passed("NSET")).Trim(), "")
+        Dim rs As New ResultSet()
+        rs.Columns.AddRange(procs("VIOLATIONS_CHECK_RESIDENTS_TYPE").Sets(0))
+        For Each r In clients.Rows.Where(Function(x) (TypeOf Cell(x, "BANK_ID") Is DBNull OrElse Normal(Cell(x, "BANK_ID")) = bank) AndAlso
+                                             (nset = "" OrElse nset = "000" OrElse TypeOf Cell(x, "NSET") Is DBNull OrElse Normal(Cell(x, "NSET")) = Normal(nset)) AndAlso
+                                             (TypeOf Joined("NAME_TYPE", x) Is DBNull OrElse Not {"R", "N"}.Contains(Normal(Cell(x, "PR_REZ")))))
+            rs.Rows.Add(rs.Columns.Select(Function(c) Value(r, c)).ToArray())
+        Next
+        Dim res As New CallResult()
+        res.Sets.Add(rs)
+        Return res
+    End Function
 
 End Class
