@@ -126,6 +126,7 @@ Public Class SqlStore
             If Text.RegularExpressions.Regex.IsMatch(name, "^F664_4_R\d_EXPORT") AndAlso procs.ContainsKey(name) AndAlso procs(name).Table = "" Then Return FiguresNotKept(procs(name))
             If name = "VBK_LIST_TO_CB_S102" Then Return ClosedUksToSend(args)
             If name = "VIOLATIONS_CHECK_RESIDENTS_TYPE" Then Return ClientsWithoutTypeOrResidence(args)
+            If name = "F664_4_PERIOD_CALC_R1" Then Return PeriodSectionI(args)
             ' A VBK logged as sent to the Bank of Russia is stamped with the time it was logged.
             If name = "SEND_LOG_VBK_4212U_INSERT" AndAlso Not args.Any(Function(a) a.Name.Equals("D_SEND", StringComparison.OrdinalIgnoreCase)) Then args.Add(New SqlArg With {.Name = "D_SEND", .Value = Now})
             Dim formed = FormedReport(name, args)
@@ -2202,6 +2203,63 @@ Public Class SqlStore
         Next
         Dim res As New CallResult()
         res.Sets.Add(rs)
+        Return res
+    End Function
+
+    ''' <summary>F664_4_PERIOD_CALC_R1, section I of 0409664 for a period (@BANK_ID, @D_BEG, @D_END; Frm664): the bank's
+    ''' payments (OPLATA; a NULL bank is the one bank's) with an operation code dated (D_REFER) in the period, per currency
+    ''' of payment (VALP) and every currency of the period's opening balances (F664_PERIOD_TUNER): credited (directions
+    ''' 1, 7, 8, as ListTotals pairs them) TOTAL_SUM_IN, debited (2, 9, 0) TOTAL_SUM_OUT, the balance REST_BEGIN (0 without
+    ''' one) and REST_END = REST_BEGIN + in - out, kept in F664_4_PERIOD_R1 (and the balance row corrected or added, as the
+    ''' form's return codes 30/40 tell), per operation code SUM_IN/SUM_OUT in F664_4_PERIOD_R1_KODOP; the period's earlier
+    ''' results of the bank go first. Its exports (F664_4_PERIOD_R1_EXPORT*) read those tables.</summary>
+    Private Function PeriodSectionI(args As List(Of SqlArg)) As CallResult
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim bank = Normal(passed("BANK_ID"))
+        Dim first = TdsType.ToDate(passed("D_BEG")).Date, last = TdsType.ToDate(passed("D_END")).Date
+        Dim ofBank = Function(r As Dictionary(Of String, Object)) TypeOf Cell(r, "BANK_ID") Is DBNull OrElse Normal(Cell(r, "BANK_ID")) = bank
+        Dim dated = Function(r As Dictionary(Of String, Object), c As String) TypeOf Cell(r, c) Is Date OrElse TypeOf Cell(r, c) Is String AndAlso TdsType.ToText(Cell(r, c)).Trim() <> ""
+        Dim payments As Table = Nothing, balances As Table = Nothing, results As Table = Nothing, codes As Table = Nothing
+        If Not tables.TryGetValue("OPLATA", payments) Then payments = New Table()
+        If Not tables.TryGetValue("F664_PERIOD_TUNER", balances) Then balances = New Table()
+        If Not tables.TryGetValue("F664_4_PERIOD_R1", results) Then results = New Table()
+        If Not tables.TryGetValue("F664_4_PERIOD_R1_KODOP", codes) Then codes = New Table()
+        Dim paid = payments.Rows.Where(Function(r) ofBank(r) AndAlso dated(r, "D_REFER") AndAlso TdsType.ToDate(Cell(r, "D_REFER")).Date >= first AndAlso
+                                           TdsType.ToDate(Cell(r, "D_REFER")).Date <= last AndAlso TdsType.ToText(Cell(r, "KODOP")).Trim() <> "" AndAlso
+                                           TdsType.ToText(Cell(r, "VALP")).Trim() <> "").ToList()
+        Dim own = balances.Rows.Where(Function(r) ofBank(r) AndAlso dated(r, "D_BEG") AndAlso TdsType.ToDate(Cell(r, "D_BEG")).Date = first AndAlso
+                                          dated(r, "D_END") AndAlso TdsType.ToDate(Cell(r, "D_END")).Date = last).ToList()
+        Dim currencies = own.Select(Function(r) TdsType.ToText(Cell(r, "KVAL")).Trim()).Concat(paid.Select(Function(r) TdsType.ToText(Cell(r, "VALP")).Trim())).
+                             Where(Function(v) v <> "").Distinct().OrderBy(Function(v) v, StringComparer.Ordinal).ToList()
+        Dim period = Function(r As Dictionary(Of String, Object)) ofBank(r) AndAlso dated(r, "D_BEG") AndAlso TdsType.ToDate(Cell(r, "D_BEG")).Date = first
+        results.Rows.RemoveAll(Function(r) period(r))
+        codes.Rows.RemoveAll(Function(r) period(r))
+        Dim sums = Function(rows As IEnumerable(Of Dictionary(Of String, Object)), directions As String()) rows.Where(Function(r) directions.Contains(Normal(Cell(r, "DIRECTION")))).Sum(Function(r) Amount(Cell(r, "SUMP")))
+        Dim credit = {"1", "7", "8"}, debit = {"2", "9", "0"}
+        For Each kval In currencies
+            Dim ofCurrency = paid.Where(Function(r) TdsType.ToText(Cell(r, "VALP")).Trim() = kval).ToList()
+            Dim balance = own.FirstOrDefault(Function(r) TdsType.ToText(Cell(r, "KVAL")).Trim() = kval)
+            Dim restBegin = If(balance Is Nothing, 0D, Amount(Cell(balance, "REST_BEGIN")))
+            Dim restEnd = restBegin + sums(ofCurrency, credit) - sums(ofCurrency, debit)
+            If balance Is Nothing Then
+                AddRow("F664_PERIOD_TUNER", balances, New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {
+                    {"BANK_ID", passed("BANK_ID")}, {"D_BEG", first}, {"D_END", last}, {"KVAL", kval}, {"REST_BEGIN", 0D}, {"REST_END", restEnd}})
+            Else
+                balance("REST_END") = restEnd : AddColumn(balances, "REST_END")
+            End If
+            AddRow("F664_4_PERIOD_R1", results, New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {
+                {"BANK_ID", passed("BANK_ID")}, {"D_BEG", first}, {"D_END", last}, {"KVAL", kval}, {"NAMEV", Lookup("VALW", "KOD", kval, "NAMEV")},
+                {"REST_BEGIN", restBegin}, {"REST_END", restEnd}, {"TOTAL_SUM_OUT", sums(ofCurrency, debit)}, {"TOTAL_SUM_IN", sums(ofCurrency, credit)}})
+            For Each code In ofCurrency.GroupBy(Function(r) TdsType.ToText(Cell(r, "KODOP")).Trim()).OrderBy(Function(g) g.Key, StringComparer.Ordinal)
+                AddRow("F664_4_PERIOD_R1_KODOP", codes, New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {
+                    {"BANK_ID", passed("BANK_ID")}, {"D_BEG", first}, {"D_END", last}, {"KVAL", kval}, {"KODOP", code.Key},
+                    {"SUM_OUT", sums(code, debit)}, {"SUM_IN", sums(code, credit)}})
+            Next
+        Next
+        tables("F664_4_PERIOD_R1") = results : tables("F664_4_PERIOD_R1_KODOP") = codes : tables("F664_PERIOD_TUNER") = balances
+        Save()
+        Dim res = StatusAnswer(0)
+        res.Outputs("RC") = 0
         Return res
     End Function
 

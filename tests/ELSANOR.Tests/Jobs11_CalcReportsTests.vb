@@ -44,18 +44,60 @@ Public Class Jobs11_CalcReportsTests
         combo.SelectedIndex = combo.Items.Cast(Of Object)().ToList().FindIndex(Function(x) x.ToString().Contains(text))
     End Sub
 
-    ' 11.6 0409664 → export to PTK PSD, for a period: the marked bank (by its BIK) with its attributes and the signatories go to the
-    ' exchange file, dated the working day after the period; a bank without operations gets the pr00 line.
+    ''' <summary>
+    ''' A period's section I of 0409664 as the program makes it: the opening balance of USD as the period tuner
+    ''' (Frm664_PeriodTuner) saves it, a client's payments in USD as its card saves them (credited 70 under 11100,
+    ''' debited 20 under the debit code given), and the period calculated by the 0409664 report form (Frm664, «Сформировать»).
+    ''' </summary>
+    Private Sub CalculatedPeriod(dBeg As Date, dEnd As Date, debitCode As String)
+        Rows(db.ConnectionString(), "F664_PERIOD_TUNER_INSERT", "@BANK_ID", BCCAS.Current.Bank.ID, "@D_BEG", dBeg, "@D_END", dEnd, "@KVAL", "840",
+             "@REST_BEGIN", 100.0, "@REST_END", DBNull.Value, "@ERR_MSG", "")
+        Dim client = SavedClient(db.ConnectionString(), "ООО «Период 664»")
+        Payment(client, "@KODOP", "11100", "@SUMP", 70D, "@D_REFER", dBeg.AddDays(9))
+        Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@NPP", 2, "@DIRECTION", 2, "@VALP", "840", "@PRIZ_138", "2",
+               "@KODOP", debitCode, "@SUMP", 20D, "@D_REFER", dBeg.AddDays(10))
+        Dim folder = Path.Combine(Path.GetTempPath(), "F664_CALC_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Dim protocols = gPathProtokol
+        Dim main = MainWindow()
+        gPathProtokol = folder
+        Using answers = New ModalAnswers With {.Yes = True}
+            answers.Answer(Of Frm664)(
+                Sub(f)
+                    f.rbtnPeriod.Checked = True
+                    f.tbD_BEG.Text = dBeg.ToString("dd.MM.yyyy")
+                    f.tbD_END.Text = dEnd.ToString("dd.MM.yyyy")
+                    f.chkXML_CB.Checked = False
+                    f.chkPTK_PCD.Checked = False
+                    f.tbPath.Text = folder
+                    f.btnRun.PerformClick()
+                End Sub)
+            Try
+                Run(main, "mnu664Report_Click")
+            Finally
+                CloseViewers()
+                CloseMainWindow()
+                gPathProtokol = protocols
+            End Try
+            Assert.True(answers.Texts.Any(Function(t) t.Contains("Отчёт по форме 0409664 сформирован")), String.Join(" | ", answers.Texts))
+        End Using
+        Directory.Delete(folder, True)
+    End Sub
+
+    ' 11.6 0409664 → export to PTK PSD, for a period calculated from the payments and the opening balance entered: the
+    ' marked bank (by its BIK) with its attributes and the signatories go to the exchange file, dated the working day
+    ' after the period, with the currency's sums per operation code and its balances and totals.
     <Fact>
     Public Sub F664ExportToPtkPsd_WritesTheExchangeFileForThePeriod()
+        CalculatedPeriod(#6/1/2025#, #6/30/2025#, "21100")
         Dim file = Path.Combine(Path.GetTempPath(), "F664_PTKPCD_" & Guid.NewGuid().ToString("N") & ".txt")
         Dim main = MainWindow()
         Using answers = New ModalAnswers().Answer(Of Frm664_PTK_PCD)(
             Sub(f)
                 f.rbtnPeriod.Checked = True
                 f.rbtnBIK.Checked = True
-                f.tbD_BEG.Text = "01.03.2026"
-                f.tbD_END.Text = "31.03.2026"
+                f.tbD_BEG.Text = "01.06.2025"
+                f.tbD_END.Text = "30.06.2025"
                 f.grdBANKS(0, 1) = True
                 f.tbRegN.Text = "1000"
                 f.cmbFIO_BOSS.Text = "Петров П.П."
@@ -71,11 +113,16 @@ Public Class Jobs11_CalcReportsTests
         End Using
         Dim lines = IO.File.ReadAllLines(file, Text.Encoding.GetEncoding(1251))
         IO.File.Delete(file)
-        Dim prefix = "044525000" & vbTab & "01.04.2026" & vbTab
+        Dim prefix = "044525000" & vbTab & "01.07.2025" & vbTab
         Assert.Contains(prefix & "$attrib$2" & vbTab & "$attrib$" & vbTab & "regnom" & vbTab & "1000" & vbTab & "F664Rvo", lines)
         Assert.Contains(prefix & "$attrib$2" & vbTab & "$attrib$" & vbTab & "fullname" & vbTab & "Банк" & vbTab & "F664Rvo", lines)
         Assert.Contains(prefix & "$attrib$2" & vbTab & "$attrib$" & vbTab & "chiefname" & vbTab & "Петров П.П." & vbTab & "F664Rvo", lines)
-        Assert.Contains(prefix & "F664Rpr" & vbTab & "pr00" & vbTab & "val" & vbTab & "0" & vbTab & "$empty$", lines)
+        Assert.DoesNotContain(lines, Function(l) l.Contains(vbTab & "pr00" & vbTab))
+        ' Each figure line: prefix, part, row, column, sum, currency, $empty$.
+        Dim sum = Function(part As String, row As String, column As String) Decimal.Parse(lines.Select(Function(l) l.Split(ControlChars.Tab)).Single(
+            Function(f) f.Length = 8 AndAlso f(0) & vbTab & f(1) & vbTab = prefix AndAlso f(2) = part AndAlso f(3) = row AndAlso f(4) = column AndAlso f(6) = "840")(5).Replace(",", "."), Globalization.CultureInfo.InvariantCulture)
+        Assert.Equal({70D, 0D, 0D, 20D}, {sum("F664Rvo", "11100", "s2"), sum("F664Rvo", "11100", "s1"), sum("F664Rvo", "21100", "s2"), sum("F664Rvo", "21100", "s1")})
+        Assert.Equal({100D, 20D, 70D, 150D}, {sum("F664Rit", "1", "vx"), sum("F664Rit", "1", "s1"), sum("F664Rit", "1", "s2"), sum("F664Rit", "1", "ix")})
     End Sub
 
     ' 11.10 0409402 → export to KLIKO: the banks listed marked are calculated and the month's results written to
@@ -416,19 +463,14 @@ Public Class Jobs11_CalcReportsTests
         Assert.DoesNotContain("ПП-664-10100", shown)
     End Sub
 
-    ' 11.5 0409664 → export to KLIKO, for a period: each currency of the period's section I results is written with
-    ' its totals (the linked totals set) and balances, then its operation codes.
+    ' 11.5 0409664 → export to KLIKO, for a period calculated from the payments and the opening balance entered: each
+    ' currency of the period's section I results is written with its totals (the linked totals set) and balances, then
+    ' its operation codes.
     <Fact>
     Public Sub F664ExportToKliko_WritesTheCurrenciesOfThePeriod()
         Dim folder = Path.Combine(Path.GetTempPath(), "F664_KLIKO_" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
-        ' What the period calculation leaves: one currency of section I and its operation code. Kept as seeded result rows:
-        ' the 0409664 figures are the real database's calculation (verification.md section 4), which the stand-in does not make.
-        ' The currency's name stays in the row: the stand-in joins NAMEV from VALW by KVALK or KODV only, not by KVAL.
-        Rows(db.ConnectionString(), "F664_4_PERIOD_R1_INSERT", "@D_BEG", #3/1/2025#, "@D_END", #3/31/2025#, "@KVAL", "840", "@NAMEV", "Доллар США",
-             "@REST_BEGIN", 100D, "@REST_END", 150D, "@TOTAL_SUM_OUT", 20D, "@TOTAL_SUM_IN", 70D)
-        Rows(db.ConnectionString(), "F664_4_PERIOD_R1_KODOP_INSERT", "@D_BEG", #3/1/2025#, "@D_END", #3/31/2025#, "@KVAL", "840", "@KODOP", "11100",
-             "@SUM_OUT", 20D, "@SUM_IN", 70D)
+        CalculatedPeriod(#3/1/2025#, #3/31/2025#, "11100")
         Dim protocols = gPathProtokol
         Dim main = MainWindow()
         gPathProtokol = folder
