@@ -125,6 +125,36 @@ Public Class Jobs11_CalcReportsTests
         Assert.Equal({100D, 20D, 70D, 150D}, {sum("F664Rit", "1", "vx"), sum("F664Rit", "1", "s1"), sum("F664Rit", "1", "s2"), sum("F664Rit", "1", "ix")})
     End Sub
 
+    ' 11.6 0409664 → export to PTK PSD, for a month the bank's figures have nothing in: the file is written with the
+    ' bank's attributes and the pr00 line of a report without operations.
+    <Fact>
+    Public Sub F664ExportToPtkPsd_WritesAMonthWithoutOperations()
+        Dim file = Path.Combine(Path.GetTempPath(), "F664_PTKPCD_" & Guid.NewGuid().ToString("N") & ".txt")
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().Answer(Of Frm664_PTK_PCD)(
+            Sub(f)
+                f.rbtnMon.Checked = True
+                f.cmbYear.Text = "2024"
+                f.cmbMonth.SelectedIndex = 1
+                f.rbtnBIK.Checked = True
+                f.grdBANKS(0, 1) = True
+                f.tbRegN.Text = "1000"
+                f.tbPath.Text = file
+                f.btnRun.PerformClick()
+            End Sub)
+            Try
+                Run(main, "mnu664ExportPTKPCD_Click")
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.True(answers.Texts.Count = 1 AndAlso answers.Texts(0).Contains("Файл экспорта сформирован"), String.Join(" | ", answers.Texts))
+        End Using
+        Dim lines = IO.File.ReadAllLines(file, Text.Encoding.GetEncoding(1251))
+        IO.File.Delete(file)
+        Assert.Contains(lines, Function(l) l.StartsWith("044525000" & vbTab) AndAlso l.Contains(vbTab & "regnom" & vbTab & "1000" & vbTab))
+        Assert.Contains(lines, Function(l) l.StartsWith("044525000" & vbTab) AndAlso l.EndsWith(vbTab & "pr00" & vbTab & "val" & vbTab & "0" & vbTab & "$empty$"))
+    End Sub
+
     ' 11.10 0409402 → export to KLIKO: the banks listed marked are calculated and the month's results written to
     ' the .SAV file, section 1 and section 2.
     <Fact>
