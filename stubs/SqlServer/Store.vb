@@ -127,6 +127,7 @@ Public Class SqlStore
             If name = "VBK_LIST_TO_CB_S102" Then Return ClosedUksToSend(args)
             If name = "VIOLATIONS_CHECK_RESIDENTS_TYPE" Then Return ClientsWithoutTypeOrResidence(args)
             If name = "F664_4_PERIOD_CALC_R1" Then Return PeriodSectionI(args)
+            If name = "F664_4_CALC_R1" Then FixedReport(args)
             ' A VBK logged as sent to the Bank of Russia is stamped with the time it was logged.
             If name = "SEND_LOG_VBK_4212U_INSERT" AndAlso Not args.Any(Function(a) a.Name.Equals("D_SEND", StringComparison.OrdinalIgnoreCase)) Then args.Add(New SqlArg With {.Name = "D_SEND", .Value = Now})
             Dim formed = FormedReport(name, args)
@@ -2262,5 +2263,20 @@ Public Class SqlStore
         res.Outputs("RC") = 0
         Return res
     End Function
+
+    ''' <summary>F664_4_CALC_R1 with a @DATE_FIX (the 0409664 report of a month formed with «Зафиксировать состояние
+    ''' отчётности»: Frm664, Frm664_KLIKO) records the fix in the journal the comparison of earlier periods lists
+    ''' (F664_4_R1_FIX, Frm664CalcAmountPrevMonth): bank, year, month, the time, the user (UID, FIO his name, N_SET his
+    ''' net number), not deleted. The calculation then goes on as usual.</summary>
+    Private Sub FixedReport(args As List(Of SqlArg))
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        If Not passed.ContainsKey("DATE_FIX") OrElse TypeOf passed("DATE_FIX") Is DBNull OrElse TdsType.ToText(passed("DATE_FIX")).Trim() = "" Then Return
+        Dim journal As Table = Nothing
+        If Not tables.TryGetValue("F664_4_R1_FIX", journal) Then journal = New Table()
+        Dim uid = If(passed.ContainsKey("UID"), passed("UID"), DBNull.Value)
+        AddRow("F664_4_R1_FIX", journal, New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {
+            {"BANK_ID", passed("BANK_ID")}, {"UID", uid}, {"MARK", False}, {"DATE_FIX", TdsType.ToDate(passed("DATE_FIX"))}, {"YEAR", passed("YEAR")},
+            {"MONTH", passed("MONTH")}, {"N_SET", Lookup("USERS", "UID", uid, "NSET")}, {"FIO", Lookup("USERS", "UID", uid, "NAME")}, {"DEL_FLAG", False}})
+    End Sub
 
 End Class

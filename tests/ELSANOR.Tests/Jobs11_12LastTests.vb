@@ -11,19 +11,46 @@ Public Class Jobs11_12LastTests
         Me.db = db
     End Sub
 
-    ' 11.8 0409664 → «Выявление предыдущих отчётных периодов, в которых произошли изменения»: the journal lists the
-    ' fixed period; marked and compared, the previous comparison is cleared, the period recalculated and compared, and
-    ' with nothing changed the program says so.
+    ' 11.8 0409664 → «Выявление предыдущих отчётных периодов, в которых произошли изменения»: the month's report formed
+    ' with its state fixed is listed in the journal; marked and compared, the previous comparison is cleared, the period
+    ' recalculated and compared, and with nothing changed the program says so.
     <Fact>
     Public Sub F664Compare_ListsTheFixedPeriodAndComparesTheMarkedOne()
         Dim uid = BCCAS.Current.User.UID
-        ' The fixed period and the previous comparison are rows only the database makes (its 0409664 calculation and
-        ' F664_4_COMPARE_RESULTS_FILL; verification.md section 4): no window of the program enters them, so they are seeded.
-        Rows(db.ConnectionString(), "F664_4_R1_FIX_INSERT", "@UID", uid, "@MARK", False, "@DATE_FIX", New Date(2024, 6, 3),
-             "@YEAR", "2024", "@MONTH", "05", "@N_SET", "001", "@FIO", "Иванов И.И.", "@DEL_FLAG", False)
+        ' The previous comparison is a row only the database makes (F664_4_COMPARE_RESULTS_FILL, its differences of the
+        ' 0409664 figures; verification.md section 4, the columns only in the .rpt): no window enters it, so it is seeded.
         Rows(db.ConnectionString(), "F664_4_COMPARE_RESULTS_INSERT", "@UID", uid, "@YEAR", "2024", "@MONTH", "04")
-        Dim listed As New List(Of String)
+        Dim folder = Path.Combine(Path.GetTempPath(), "F664_FIX_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Dim protocols = gPathProtokol
         Dim main = MainWindow()
+        gPathProtokol = folder
+        ' The report of 05/2024 formed with «Зафиксировать состояние отчётности после её формирования?» answered Yes.
+        Using answers = New ModalAnswers With {.Yes = True}
+            answers.Answer(Of Frm664)(
+                Sub(f)
+                    f.rbtnMon.Checked = True
+                    f.cmbYear.Text = "2024"
+                    f.cmbMonth.SelectedIndex = 4
+                    f.chkXML_CB.Checked = False
+                    f.chkPTK_PCD.Checked = False
+                    f.tbPath.Text = folder
+                    f.btnRun.PerformClick()
+                End Sub)
+            Try
+                Run(main, "mnu664Report_Click")
+            Finally
+                For Each v In Application.OpenForms.OfType(Of FrmReportViewer)().ToList()
+                    v.Dispose()
+                Next
+                CloseMainWindow()
+                gPathProtokol = protocols
+            End Try
+            Assert.True(answers.Texts.Any(Function(t) t.Contains("Зафиксировать состояние отчётности")), String.Join(" | ", answers.Texts))
+        End Using
+        Directory.Delete(folder, True)
+        Dim listed As New List(Of String)
+        main = MainWindow()
         Using answers = New ModalAnswers().Answer(Of Frm664CalcAmountPrevMonth)(
             Sub(f)
                 Dim dt = CType(f.Grid.DataSource, DataSet).Tables("F664_FIX")
