@@ -126,8 +126,8 @@ Public Class SqlStore
             If Text.RegularExpressions.Regex.IsMatch(name, "^F664_4_R\d_EXPORT") AndAlso procs.ContainsKey(name) AndAlso procs(name).Table = "" Then Return FiguresNotKept(procs(name))
             If name = "VBK_LIST_TO_CB_S102" Then Return ClosedUksToSend(args)
             If name = "VIOLATIONS_CHECK_RESIDENTS_TYPE" Then Return ClientsWithoutTypeOrResidence(args)
-            If name = "F664_4_PERIOD_CALC_R1" Then Return PeriodSectionI(args)
-            If name = "F664_4_CALC_R1" Then FixedReport(args)
+            If name = "F664_4_PERIOD_CALC_R1" Then Return PeriodSectionI(args, False)
+            If name = "F664_4_CALC_R1" Then FixedReport(args) : PeriodSectionI(args, True)
             ' A VBK logged as sent to the Bank of Russia is stamped with the time it was logged.
             If name = "SEND_LOG_VBK_4212U_INSERT" AndAlso Not args.Any(Function(a) a.Name.Equals("D_SEND", StringComparison.OrdinalIgnoreCase)) Then args.Add(New SqlArg With {.Name = "D_SEND", .Value = Now})
             Dim formed = FormedReport(name, args)
@@ -1282,7 +1282,8 @@ Public Class SqlStore
         Return res
     End Function
 
-    ''' <summary>A report's figures the database computes and keeps (the monthly sections of 0409664, F664_4_R*_EXPORT*) are
+    ''' <summary>A report's figures the database computes and keeps (the monthly sections II-VI of 0409664, F664_4_R*_EXPORT*
+    ''' without a table; section I: PeriodSectionI) are
     ''' not kept here: each list of the answer has no rows, each set of totals (every column a sum: TOTAL_*, REST_*, SUM_*)
     ''' one row of zeros, the sums of no rows.</summary>
     Private Shared Function FiguresNotKept(info As ProcInfo) As CallResult
@@ -2213,26 +2214,48 @@ Public Class SqlStore
     ''' 1, 7, 8, as ListTotals pairs them) TOTAL_SUM_IN, debited (2, 9, 0) TOTAL_SUM_OUT, the balance REST_BEGIN (0 without
     ''' one) and REST_END = REST_BEGIN + in - out, kept in F664_4_PERIOD_R1 (and the balance row corrected or added, as the
     ''' form's return codes 30/40 tell), per operation code SUM_IN/SUM_OUT in F664_4_PERIOD_R1_KODOP; the period's earlier
-    ''' results of the bank go first. Its exports (F664_4_PERIOD_R1_EXPORT*) read those tables.</summary>
-    Private Function PeriodSectionI(args As List(Of SqlArg)) As CallResult
+    ''' results of the bank go first. Its exports (F664_4_PERIOD_R1_EXPORT*) read those tables. F664_4_CALC_R1 (monthly):
+    ''' the same for the month (@YEAR, @MONTH) or its decade (@N_DEC 1-3: days 1-10, 11-20, 21 on), with the month's
+    ''' opening balances of no type of account (F664_TUNER, TYPE_SCHET empty; not written back), kept in F664_4_R1 and
+    ''' F664_4_R1_KODOP, read by F664_4_R1_EXPORT*.</summary>
+    Private Function PeriodSectionI(args As List(Of SqlArg), monthly As Boolean) As CallResult
         Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
         Dim bank = Normal(passed("BANK_ID"))
-        Dim first = TdsType.ToDate(passed("D_BEG")).Date, last = TdsType.ToDate(passed("D_END")).Date
+        Dim first, last As Date
+        If monthly Then
+            Dim decade = If(passed.ContainsKey("N_DEC") AndAlso Not TypeOf passed("N_DEC") Is DBNull AndAlso TdsType.ToText(passed("N_DEC")).Trim() <> "", CInt(Amount(passed("N_DEC"))), 0)
+            first = New Date(CInt(Amount(passed("YEAR"))), CInt(Amount(passed("MONTH"))), 1)
+            last = first.AddMonths(1).AddDays(-1)
+            If decade > 0 Then first = first.AddDays(10 * (decade - 1)) : If decade < 3 Then last = first.AddDays(9)
+        Else
+            first = TdsType.ToDate(passed("D_BEG")).Date : last = TdsType.ToDate(passed("D_END")).Date
+        End If
+        Dim kept = If(monthly, "F664_4_R1", "F664_4_PERIOD_R1"), tuner = If(monthly, "F664_TUNER", "F664_PERIOD_TUNER")
         Dim ofBank = Function(r As Dictionary(Of String, Object)) TypeOf Cell(r, "BANK_ID") Is DBNull OrElse Normal(Cell(r, "BANK_ID")) = bank
         Dim dated = Function(r As Dictionary(Of String, Object), c As String) TypeOf Cell(r, c) Is Date OrElse TypeOf Cell(r, c) Is String AndAlso TdsType.ToText(Cell(r, c)).Trim() <> ""
         Dim payments As Table = Nothing, balances As Table = Nothing, results As Table = Nothing, codes As Table = Nothing
         If Not tables.TryGetValue("OPLATA", payments) Then payments = New Table()
-        If Not tables.TryGetValue("F664_PERIOD_TUNER", balances) Then balances = New Table()
-        If Not tables.TryGetValue("F664_4_PERIOD_R1", results) Then results = New Table()
-        If Not tables.TryGetValue("F664_4_PERIOD_R1_KODOP", codes) Then codes = New Table()
+        If Not tables.TryGetValue(tuner, balances) Then balances = New Table()
+        If Not tables.TryGetValue(kept, results) Then results = New Table()
+        If Not tables.TryGetValue(kept & "_KODOP", codes) Then codes = New Table()
         Dim paid = payments.Rows.Where(Function(r) ofBank(r) AndAlso dated(r, "D_REFER") AndAlso TdsType.ToDate(Cell(r, "D_REFER")).Date >= first AndAlso
                                            TdsType.ToDate(Cell(r, "D_REFER")).Date <= last AndAlso TdsType.ToText(Cell(r, "KODOP")).Trim() <> "" AndAlso
                                            TdsType.ToText(Cell(r, "VALP")).Trim() <> "").ToList()
-        Dim own = balances.Rows.Where(Function(r) ofBank(r) AndAlso dated(r, "D_BEG") AndAlso TdsType.ToDate(Cell(r, "D_BEG")).Date = first AndAlso
-                                          dated(r, "D_END") AndAlso TdsType.ToDate(Cell(r, "D_END")).Date = last).ToList()
+        Dim ofMonth = Function(r As Dictionary(Of String, Object)) Normal(Cell(r, "YEAR")) = Normal(passed("YEAR")) AndAlso Normal(Cell(r, "MONTH")) = Normal(passed("MONTH"))
+        Dim own = balances.Rows.Where(Function(r) ofBank(r) AndAlso If(monthly, ofMonth(r) AndAlso TdsType.ToText(Cell(r, "TYPE_SCHET")).Trim() = "",
+                                          dated(r, "D_BEG") AndAlso TdsType.ToDate(Cell(r, "D_BEG")).Date = first AndAlso dated(r, "D_END") AndAlso TdsType.ToDate(Cell(r, "D_END")).Date = last)).ToList()
         Dim currencies = own.Select(Function(r) TdsType.ToText(Cell(r, "KVAL")).Trim()).Concat(paid.Select(Function(r) TdsType.ToText(Cell(r, "VALP")).Trim())).
                              Where(Function(v) v <> "").Distinct().OrderBy(Function(v) v, StringComparer.Ordinal).ToList()
-        Dim period = Function(r As Dictionary(Of String, Object)) ofBank(r) AndAlso dated(r, "D_BEG") AndAlso TdsType.ToDate(Cell(r, "D_BEG")).Date = first
+        Dim period = Function(r As Dictionary(Of String, Object)) ofBank(r) AndAlso If(monthly, ofMonth(r), dated(r, "D_BEG") AndAlso TdsType.ToDate(Cell(r, "D_BEG")).Date = first)
+        ' The keys of a result row: the period's dates, or the month and decade.
+        Dim keyed = Function(values As Dictionary(Of String, Object))
+                        If monthly Then
+                            values("YEAR") = passed("YEAR") : values("MONTH") = passed("MONTH") : values("N_DEC") = If(passed.ContainsKey("N_DEC"), passed("N_DEC"), DBNull.Value)
+                        Else
+                            values("D_BEG") = first : values("D_END") = last
+                        End If
+                        Return values
+                    End Function
         results.Rows.RemoveAll(Function(r) period(r))
         codes.Rows.RemoveAll(Function(r) period(r))
         Dim sums = Function(rows As IEnumerable(Of Dictionary(Of String, Object)), directions As String()) rows.Where(Function(r) directions.Contains(Normal(Cell(r, "DIRECTION")))).Sum(Function(r) Amount(Cell(r, "SUMP")))
@@ -2242,22 +2265,22 @@ Public Class SqlStore
             Dim balance = own.FirstOrDefault(Function(r) TdsType.ToText(Cell(r, "KVAL")).Trim() = kval)
             Dim restBegin = If(balance Is Nothing, 0D, Amount(Cell(balance, "REST_BEGIN")))
             Dim restEnd = restBegin + sums(ofCurrency, credit) - sums(ofCurrency, debit)
-            If balance Is Nothing Then
+            If monthly Then
+            ElseIf balance Is Nothing Then
                 AddRow("F664_PERIOD_TUNER", balances, New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {
                     {"BANK_ID", passed("BANK_ID")}, {"D_BEG", first}, {"D_END", last}, {"KVAL", kval}, {"REST_BEGIN", 0D}, {"REST_END", restEnd}})
             Else
                 balance("REST_END") = restEnd : AddColumn(balances, "REST_END")
             End If
-            AddRow("F664_4_PERIOD_R1", results, New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {
-                {"BANK_ID", passed("BANK_ID")}, {"D_BEG", first}, {"D_END", last}, {"KVAL", kval}, {"NAMEV", Lookup("VALW", "KOD", kval, "NAMEV")},
-                {"REST_BEGIN", restBegin}, {"REST_END", restEnd}, {"TOTAL_SUM_OUT", sums(ofCurrency, debit)}, {"TOTAL_SUM_IN", sums(ofCurrency, credit)}})
+            AddRow(kept, results, keyed(New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {
+                {"BANK_ID", passed("BANK_ID")}, {"KVAL", kval}, {"NAMEV", Lookup("VALW", "KOD", kval, "NAMEV")},
+                {"REST_BEGIN", restBegin}, {"REST_END", restEnd}, {"TOTAL_SUM_OUT", sums(ofCurrency, debit)}, {"TOTAL_SUM_IN", sums(ofCurrency, credit)}}))
             For Each code In ofCurrency.GroupBy(Function(r) TdsType.ToText(Cell(r, "KODOP")).Trim()).OrderBy(Function(g) g.Key, StringComparer.Ordinal)
-                AddRow("F664_4_PERIOD_R1_KODOP", codes, New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {
-                    {"BANK_ID", passed("BANK_ID")}, {"D_BEG", first}, {"D_END", last}, {"KVAL", kval}, {"KODOP", code.Key},
-                    {"SUM_OUT", sums(code, debit)}, {"SUM_IN", sums(code, credit)}})
+                AddRow(kept & "_KODOP", codes, keyed(New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {
+                    {"BANK_ID", passed("BANK_ID")}, {"KVAL", kval}, {"KODOP", code.Key}, {"SUM_OUT", sums(code, debit)}, {"SUM_IN", sums(code, credit)}}))
             Next
         Next
-        tables("F664_4_PERIOD_R1") = results : tables("F664_4_PERIOD_R1_KODOP") = codes : tables("F664_PERIOD_TUNER") = balances
+        tables(kept) = results : tables(kept & "_KODOP") = codes : tables(tuner) = balances
         Save()
         Dim res = StatusAnswer(0)
         res.Outputs("RC") = 0

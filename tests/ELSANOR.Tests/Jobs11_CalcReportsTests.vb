@@ -44,6 +44,14 @@ Public Class Jobs11_CalcReportsTests
         combo.SelectedIndex = combo.Items.Cast(Of Object)().ToList().FindIndex(Function(x) x.ToString().Contains(text))
     End Sub
 
+    ''' <summary>A client's payments in USD as its card saves them: credited 70 under 11100, debited 20 under the code given.</summary>
+    Private Sub Payments664(first As Date, debitCode As String)
+        Dim client = SavedClient(db.ConnectionString(), "ООО «Период 664»")
+        Payment(client, "@KODOP", "11100", "@SUMP", 70D, "@D_REFER", first.AddDays(9))
+        Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@NPP", 2, "@DIRECTION", 2, "@VALP", "840", "@PRIZ_138", "2",
+               "@KODOP", debitCode, "@SUMP", 20D, "@D_REFER", first.AddDays(10))
+    End Sub
+
     ''' <summary>
     ''' A period's section I of 0409664 as the program makes it: the opening balance of USD as the period tuner
     ''' (Frm664_PeriodTuner) saves it, a client's payments in USD as its card saves them (credited 70 under 11100,
@@ -52,10 +60,7 @@ Public Class Jobs11_CalcReportsTests
     Private Sub CalculatedPeriod(dBeg As Date, dEnd As Date, debitCode As String)
         Rows(db.ConnectionString(), "F664_PERIOD_TUNER_INSERT", "@BANK_ID", BCCAS.Current.Bank.ID, "@D_BEG", dBeg, "@D_END", dEnd, "@KVAL", "840",
              "@REST_BEGIN", 100.0, "@REST_END", DBNull.Value, "@ERR_MSG", "")
-        Dim client = SavedClient(db.ConnectionString(), "ООО «Период 664»")
-        Payment(client, "@KODOP", "11100", "@SUMP", 70D, "@D_REFER", dBeg.AddDays(9))
-        Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@NPP", 2, "@DIRECTION", 2, "@VALP", "840", "@PRIZ_138", "2",
-               "@KODOP", debitCode, "@SUMP", 20D, "@D_REFER", dBeg.AddDays(10))
+        Payments664(dBeg, debitCode)
         Dim folder = Path.Combine(Path.GetTempPath(), "F664_CALC_" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
         Dim protocols = gPathProtokol
@@ -525,6 +530,41 @@ Public Class Jobs11_CalcReportsTests
         Directory.Delete(folder, True)
         Assert.Contains("""840"",""Доллар США"",""Всего"",""20.000"",""70.000"",""100.000"",""150.000"",""2"",""1"",""""", lines)
         Assert.Contains("""840"","""",""11100"",""20.000"",""70.000"","""","""",""2"",""0"",""1""", lines)
+    End Sub
+
+    ' 11.5 0409664 → export to KLIKO, for a month: calculated by the form from the payments and the month's opening
+    ' balance entered (FrmTuner664D), section I gives the currency with its totals and balances and its operation codes.
+    <Fact>
+    Public Sub F664ExportToKliko_WritesTheMonthsCurrencies()
+        Dim folder = Path.Combine(Path.GetTempPath(), "F664_KLIKO_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Rows(db.ConnectionString(), "F664_TUNER_INSERT", "@BANK_ID", gBANK_ID, "@YEAR", "2025", "@MONTH", "07", "@KVAL", "840", "@REST_BEGIN", 100D,
+             "@TYPE_SCHET", DBNull.Value, "@RC", 0)
+        Payments664(#7/1/2025#, "21100")
+        Dim protocols = gPathProtokol
+        Dim main = MainWindow()
+        gPathProtokol = folder
+        Dim file = Path.Combine(folder, "F6640725.SAV")
+        Using answers = New ModalAnswers With {.Yes = True}
+            answers.Answer(Of Frm664_KLIKO)(
+                Sub(f)
+                    f.cmbYear.Text = "2025"
+                    f.cmbMonth.SelectedIndex = 6
+                    f.tbPath.Text = file
+                    f.btnRun.PerformClick()
+                End Sub)
+            Try
+                Run(main, "mnu664ExportKLIKO_Click")
+            Finally
+                CloseMainWindow()
+                gPathProtokol = protocols
+            End Try
+            Assert.True(answers.Texts.Any(Function(t) t.Contains("Подготовка информации для отчёта по форме 0409664 выполнена")), String.Join(" | ", answers.Texts))
+        End Using
+        Dim lines = IO.File.ReadAllLines(file, Text.Encoding.GetEncoding(866))
+        Directory.Delete(folder, True)
+        Assert.Contains("""840"",""Доллар США"",""Всего"",""20.000"",""70.000"",""100.000"",""150.000"",""2"",""1"",""""", lines)
+        Assert.Contains("""840"","""",""21100"",""20.000"",""0.000"","""","""",""2"",""0"",""1""", lines)
     End Sub
 
     ' 11.5 0409664 → export to KLIKO, for a month the bank's figures have nothing in: the report is prepared and its
