@@ -70,6 +70,28 @@ Public Class Jobs11_12LastTests
             Assert.True(answers.Texts.Count = 1 AndAlso answers.Texts(0).Contains("Различий не найдено."), String.Join(" | ", answers.Texts))
         End Using
         Assert.Empty(Rows(db.ConnectionString(), "F664_4_COMPARE_RESULTS_SELECT", "@UID", uid).Rows)
+        ' «Удалить» of the journal takes the fixed 05/2024 off the list, the other periods stay.
+        Dim left As New List(Of String)
+        main = MainWindow()
+        Using answers = New ModalAnswers With {.Yes = True}
+            answers.Answer(Of Frm664CalcAmountPrevMonth)(
+                Sub(f)
+                    Dim dt = CType(f.Grid.DataSource, DataSet).Tables("F664_FIX")
+                    f.Grid.CurrentRowIndex = dt.Rows.Cast(Of DataRow)().ToList().FindIndex(Function(r) r("YEAR").ToString() = "2024" AndAlso r("MONTH").ToString() = "05")
+                    f.btnDel.PerformClick()
+                    For Each r As DataRow In CType(f.Grid.DataSource, DataSet).Tables("F664_FIX").Rows
+                        left.Add(r("YEAR").ToString() & "/" & r("MONTH").ToString())
+                    Next
+                End Sub)
+            Try
+                Run(main, "mnu664Compare_Click")
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.True(answers.Texts.Any(Function(t) t.Contains("Изменения внесены")), String.Join(" | ", answers.Texts))
+        End Using
+        Assert.DoesNotContain("2024/05", left)
+        Assert.Equal(listed.Count - 1, left.Count)
     End Sub
 
     ' 14.18 172-У: «Приём квитанций о принятии (непринятии) ЭС»: the receipt of the folder is listed, taken, and marks
