@@ -85,9 +85,8 @@ Partial Public Class FrmPS_Contract
             Me.cmbVALK4.Items.Clear()
             Me.cmbNameVALK4.Items.Clear()
             With Me
-                ' CurrentRowIndex is -1 when the permissions grid is empty, and then no currency
-                ' is preselected.
-                If PSVALWRead(_resident_id, _ps_id, .cmbVALK4, .cmbNameVALK4) = 0 AndAlso .gridRAZRESH.CurrentRowIndex >= 0 Then
+                ' An empty permissions grid (CurrentRowIndex -1 on .NET, 0 under Mono) preselects no currency.
+                If PSVALWRead(_resident_id, _ps_id, .cmbVALK4, .cmbNameVALK4) = 0 AndAlso .gridRAZRESH.CurrentRowIndex >= 0 AndAlso .BindingContext(.gridRAZRESH.DataSource, .gridRAZRESH.DataMember).Count > 0 Then
                     ' The column is found by the name "VALK", not by position. If the grid value
                     ' is not in the list, FindStringExact gives -1 and the selection is cleared.
                     .cmbVALK4.SelectedIndex = .cmbVALK4.FindStringExact(CStr(.gridRAZRESH(.gridRAZRESH.CurrentRowIndex, TSGrids.GetColNumberByName(tsgridRAZRESH, Me.tsgridRAZRESHColumnsCount, "VALK"))))

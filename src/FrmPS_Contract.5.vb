@@ -224,9 +224,8 @@ Partial Public Class FrmPS_Contract
             gridRAZRESH.TableStyles.Add(tsgridRAZRESH)
 
 
-            ' CurrentRowIndex is -1 when the list is empty; in that case the edit boxes keep
-            ' whatever they held.
-            If gridRAZRESH.CurrentRowIndex >= 0 Then
+            ' An empty list (CurrentRowIndex -1 on .NET, 0 under Mono) leaves the edit boxes as they were.
+            If gridRAZRESH.CurrentRowIndex >= 0 AndAlso dtsG.Tables("PS_INFORM").Rows.Count > 0 Then
                 gridRAZRESH.Select(0)
                 ' The column number is looked up by name in the table style, so
                 ' tsgridRAZRESHColumnsCount must equal the number of styles added in the loop

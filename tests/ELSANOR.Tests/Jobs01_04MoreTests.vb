@@ -177,30 +177,40 @@ Public Class Jobs01_04MoreTests
         Assert.Equal("R", saved("PR_REZ"))
     End Sub
 
-    ' 3.5 Карточка Клиента: «Перенести данные в принятые на учет УК» copies the client's requisites into its UK on
-    ' register; a UK taken off the register keeps its own.
+    ' 3.5 Карточка Клиента: «Перенести данные в принятые на учет УК» copies the client's requisites (the INN changed in
+    ' the card and saved) into its UK on register; a UK taken off the register (FrmUK_Close) keeps its own.
     <Fact>
     Public Sub ClientCard_CopiesRequisitesIntoOpenUK()
         Dim inn = "79" & New Random().Next(10000000, 99999999)
-        Dim id = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Реквизиты»",
-                        "@TYPE", "U", "@PR_REZ", "R", "@INN", inn, "@DGREG", New Date(2000, 1, 10))
-        Dim onRegister = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", id, "@N_PS", "1", "@INN", "0000000000")
-        Dim closed = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", id, "@N_PS", "2", "@INN", "0000000000", "@D_CLOSE", New Date(2024, 1, 1))
-        Dim texts As List(Of String) = Nothing
-        Dim main = MainWindow()
-        Try
-            Dim register = ClientsOn(main, id)
+        Using jobs As New DocumentJobs(db)
+            Dim onRegister = jobs.RegisterUK()
+            Dim closed = jobs.RegisterUK()
+            Dim uks = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+            uks.Table.CurrentCell = uks.Table.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PS_ID").Value) = closed).Cells("PS_ID")
+            jobs.Driving(Of FrmUK_Close)(Sub() uks.Deregistration(),
+                Sub(f)
+                    f.cmbO_CLOSE.SelectedIndex = f.cmbO_CLOSE.FindStringExact("6.1.2")
+                    f.tbD_CLOSE.Text = Common.gBaseDate.ToString("dd.MM.yyyy")
+                    Jobs06_UkMoreTests.OnCard(f, Sub() Run(f, "btnUK_Close_Click", f, EventArgs.Empty))
+                End Sub)
+            Assert.False(IsDBNull(Rows(db.ConnectionString(), "PS_SELECT_BY_ID", "@PS_ID", closed).Rows(0)("D_CLOSE")), String.Join(" | ", jobs.Messages))
+            Dim register = jobs.Open(Of FrmMDI_RESIDENTS)(MDI.MDIForm.Residents)
+            Dim texts As List(Of String)
             Using answers = New ModalAnswers With {.Yes = True}
-                answers.Answer(Of FrmRESIDENT)(Sub(f) f.buttonToOpenUK.PerformClick())
+                answers.Answer(Of FrmRESIDENT)(Sub(f)
+                                                   f.cmbPR_REZ.SelectedValue = "R"
+                                                   Run(f, "cmbPR_REZ_SelectionChangeCommitted")
+                                                   f.tbINN.Text = inn
+                                                   f.buttonSave.PerformClick()
+                                                   f.buttonToOpenUK.PerformClick()
+                                               End Sub)
                 register.Edit()
                 texts = answers.Texts
             End Using
-        Finally
-            CloseMainWindow()
-        End Try
-        Assert.Contains(texts, Function(t) t.Contains("Обновлено Учтенных контрактов (договоров): 1."))
-        Assert.Equal(inn, Rows(db.ConnectionString(), "PS_SELECT_BY_ID", "@PS_ID", onRegister).Rows(0)("INN"))
-        Assert.Equal("0000000000", Rows(db.ConnectionString(), "PS_SELECT_BY_ID", "@PS_ID", closed).Rows(0)("INN"))
+            Assert.Contains(texts, Function(t) t.Contains("Обновлено Учтенных контрактов (договоров): 1."))
+            Assert.Equal(inn, Rows(db.ConnectionString(), "PS_SELECT_BY_ID", "@PS_ID", onRegister).Rows(0)("INN"))
+            Assert.Equal("7700000001", Rows(db.ConnectionString(), "PS_SELECT_BY_ID", "@PS_ID", closed).Rows(0)("INN"))
+        End Using
     End Sub
 
     ' 3.4 «Удалить» (toolbar) and «Удалить досье» (context menu) remove a client after the user's «Да».

@@ -334,14 +334,13 @@ Public Class Jobs05_09EditorsTests
     <Fact>
     Public Sub ConvertPassportTo181I_AfterTheUsersYes_ChangesItsForm() ' 6.15
         Using jobs As New DocumentJobs(db)
-            Dim a = jobs.Insert("UK_INSERT", "@PS_ID", "@RESIDENT_ID", jobs.ResidentID, "@N_PS", "12100001/1481/0000/1/1", "@D_PS", New Date(2012, 10, 1),
-                                "@PRIZ_138", "1")
+            Dim a = Jobs06_UkMoreTests.OldFormPassport(jobs)
             Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
 
             jobs.Answering(Sub() frm.ToUK_ToPS(), DialogResult.Yes)
 
             Assert.True(jobs.Messages.Count = 1, String.Join(" | ", jobs.Messages))
-            Assert.Contains("привести ПС 12100001/1481/0000/1/1 к форме Инструкции Банка России № 181-И", jobs.Messages(0))
+            Assert.Contains("привести ПС " & NumberOf(jobs, a) & " к форме Инструкции Банка России № 181-И", jobs.Messages(0))
             Assert.Equal("2", CStr(jobs.Rows("UK_SELECT", "@PS_ID", a).Rows(0)("PRIZ_138")))
         End Using
     End Sub
@@ -653,13 +652,16 @@ Public Class Jobs05_09EditorsTests
     Public Sub OperationCodeTuner_FromTheOperationCard_SavesTheCodesOfferedUnderContracts() ' FrmTunerVIDOP (FrmSPR_VAL_OPRD.5.vb:417)
         Using jobs As New DocumentJobs(db)
             OperationCodes(jobs)
-            jobs.Insert("PS_INSERT", "@PS_ID", "@RESIDENT_ID", jobs.ResidentID, "@N_PS", "24020001/1481/0000/1/1", "@KVALK", "840")
+            Dim nPS = NumberOf(jobs, Registered(jobs))
             Dim frm = jobs.Open(Of FrmMDI_VO)(MDI.MDIForm.VO)
             Dim title As String = Nothing, offered As New List(Of String)
             Using answers As New ModalAnswers()
                 answers.Answer(Of FrmSPR_VAL_OPRD)(
                     Sub(d)
-                        d.cmbPS.SelectedIndex = d.cmbPS.FindStringExact("24020001/1481/0000/1/1")
+                        ' The UK current in the main window comes preselected; under Mono the card's load leaves the tuner
+                        ' button off after its message box, so the user picks the passport again.
+                        d.cmbPS.SelectedIndex = -1
+                        d.cmbPS.SelectedIndex = d.cmbPS.FindStringExact(nPS)
                         d.btnTuningKODOP.PerformClick()
                     End Sub)
                 answers.Answer(Of FrmTunerVIDOP)(

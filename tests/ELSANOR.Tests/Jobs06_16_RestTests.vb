@@ -59,9 +59,7 @@ Public Class Jobs06_16_RestTests
     <Fact>
     Public Sub ReRegisterDealPassport138I_AddsTheNextReRegistrationWithItsBasis()
         Using jobs As New DocumentJobs(db)
-            Dim a = Jobs06_UkMoreTests.Registered(jobs, "13030001/1481/0000/1/1", priz138:="1")
-            Dim dog = jobs.AddContract("К-1")
-            jobs.Rows("UK_UPDATE", "@PS_ID", a, "@DOG_ID", dog, "@DOG_NPP", 1, "@D_PS", New Date(2013, 3, 1))
+            Dim a = Jobs06_UkMoreTests.OldFormPassport(jobs)
             Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
 
             jobs.Driving(Of FrmPS_Contract_138I)(Sub() frm.Edit(),

@@ -10,14 +10,44 @@ Public Class Jobs06_UkMoreTests
 
     ''' <summary>
     ''' A registered contract of the client: of the 181-И form (PRIZ_138 "2") registered in the UK card on a new contract
-    ''' (isContract 0: a credit agreement); a passport of an older form ("1" 138-И, "" 117-И) of the client typed a legal
-    ''' entity, as its card saves it.
+    ''' (isContract 0: a credit agreement); a passport of 138-И (priz138 "1") as OldFormPassport makes it.
     ''' </summary>
     Friend Shared Function Registered(jobs As DocumentJobs, nPS As String, Optional isContract As Integer = 1, Optional priz138 As String = "2") As Integer
-        If priz138 = "2" Then Return jobs.RegisterUK(isContract = 0)
-        jobs.Rows("RESIDENTS_UPDATE", "@RESIDENT_ID", jobs.ResidentID, "@TYPE", "U", "@DGR", New Date(2010, 1, 15))
-        Return jobs.Insert("UK_INSERT", "@PS_ID", "@RESIDENT_ID", jobs.ResidentID, "@N_PS", nPS, "@D_PS", New Date(2024, 2, 1),
-                           "@PRIZ_138", priz138, "@NAMEB_OFORM", "АО «Банк»", "@NAMER", "ООО «Документы»", "@OGRN", "1027700000001", "@INN", "7700000001", "@KPP", "770001001", "@DGR", New Date(2010, 1, 15))
+        If priz138 = "1" Then Return OldFormPassport(jobs)
+        Return jobs.RegisterUK(isContract = 0)
+    End Function
+
+    ''' <summary>
+    ''' A deal passport of 138-И as the user makes one: a contract registered before 01.03.2018 entered in the UK card from
+    ''' the UK list's «Добавить» (a number of March 2013 not yet taken and the dates of 01.03.2013 typed), then brought back from the 181-И
+    ''' form by the list's «Приведение ПС к форме Инструкции № 181-И» («отменить приведение»); returns its PS_ID.
+    ''' </summary>
+    Friend Shared Function OldFormPassport(jobs As DocumentJobs) As Integer
+        jobs.Rows("RESIDENTS_UPDATE", "@RESIDENT_ID", jobs.ResidentID, "@TYPE", "U", "@DGR", New Date(2010, 1, 15), "@OGRN", "1027700000001", "@INN", "7700000001", "@KPP", "770001001")
+        jobs.AddContract("К-1")
+        Dim number = "1303" & (jobs.Rows("UK_SELECT").Rows.Cast(Of DataRow).Select(Function(r) r("N_PS").ToString()).Where(Function(n) n.StartsWith("1303")).
+                                   Select(Function(n) CInt(n.Substring(4, 4))).DefaultIfEmpty(0).Max() + 1).ToString("0000")
+        Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+        jobs.Driving(Of FrmUK_Contract)(Sub() frm.Add(True),
+            Sub(card) OnCard(card, Sub()
+                                       Pick(card, "cmbContractCode", "1")
+                                       Field(card, "tbN_UK").Text = number
+                                       Field(card, "tbD_UK").Text = "01.03.2013"
+                                       Pick(card, "cmbPR_RES", "1")
+                                       Field(card, "tbD_PRED").Text = "01.03.2013"
+                                       Pick(card, "cmbTYPE_DOC_PRED", "2")
+                                       Field(card, "tbDATE_DOC_PRED").Text = "01.03.2013"
+                                       WhenOpen(Of FrmDogovorSelection)(Sub(f) DocumentJobs.Handler(f, "btnSelect_Click", f, EventArgs.Empty))
+                                       DocumentJobs.Handler(card, "btnDogovorSelect_Click", card, EventArgs.Empty)
+                                       DocumentJobs.Handler(card, "btnSave_Click", card, EventArgs.Empty)
+                                   End Sub), DialogResult.Yes)
+        Assert.True(jobs.Messages.Any(Function(m) m.StartsWith("Информация о постановке на учёт")), String.Join(" | ", jobs.Messages))
+        Dim a = CInt(jobs.Rows("UK_SELECT", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single(Function(r) CStr(r("N_PS")).StartsWith(number & "/"))("PS_ID"))
+        frm.Table.CurrentCell = frm.Table.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PS_ID").Value) = a).Cells("PS_ID")
+        jobs.Answering(Sub() frm.ToUK_ToPS(), DialogResult.Yes)
+        Assert.Equal("1", CStr(jobs.Rows("UK_SELECT", "@PS_ID", a).Rows(0)("PRIZ_138")))
+        jobs.Messages.Clear()
+        Return a
     End Function
 
     Friend Shared Function Field(frm As Form, name As String) As Control
@@ -188,36 +218,38 @@ Public Class Jobs06_UkMoreTests
         End Using
     End Sub
 
-    ''' <summary>The passport has one re-registration already; the one added is numbered next.</summary>
+    ''' <summary>A re-registration is entered in the passport's list twice; the second is numbered after the first.</summary>
     <Fact>
-    Public Sub ReRegisterDealPassport_AddsTheNextReRegistration() ' 6.5 (a passport of 117-И with one re-registration)
+    Public Sub ReRegisterDealPassport_AddsTheNextReRegistration() ' 6.5 (a passport of 117-И)
         Using jobs As New DocumentJobs(db)
-            Dim a = Registered(jobs, "06120001/1000/0000/1/0", priz138:="")
+            jobs.Rows("RESIDENTS_UPDATE", "@RESIDENT_ID", jobs.ResidentID, "@TYPE", "U", "@DGR", New Date(2010, 1, 15))
             Dim dog = jobs.AddContract("К-1")
-            jobs.Rows("UK_UPDATE", "@PS_ID", a, "@DOG_ID", dog, "@DOG_NPP", 1, "@D_PS", New Date(2006, 12, 1))
-            jobs.Insert("RAZRESH_INSERT", "@RAZR_ID", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a, "@VALK", "840", "@SUM_RAZR", 1000D)
-            jobs.Insert("PS_MOD_INSERT", "@MOD_ID", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a, "@N_PS_MOD", "1", "@D_PS_MOD", New Date(2007, 3, 1))
+            ' No window makes a 117-И passport (the UK list only opens one, FrmMDI_UK.3.vb:129; undoing a conversion gives 138-И): the database keeps it from earlier versions.
+            Dim a = jobs.Insert("UK_INSERT", "@PS_ID", "@RESIDENT_ID", jobs.ResidentID, "@N_PS", "06120001/1000/0000/1/0", "@D_PS", New Date(2006, 12, 1), "@DOG_ID", dog, "@DOG_NPP", 1,
+                                "@PRIZ_138", "", "@NAMEB_OFORM", "АО «Банк»", "@NAMER", "ООО «Документы»", "@OGRN", "1027700000001", "@INN", "7700000001", "@KPP", "770001001", "@DGR", New Date(2010, 1, 15))
             Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
 
             jobs.Driving(Of FrmPS_Contract)(Sub() frm.Edit(),
                 Sub(card) OnCard(card, Sub()
                                            WhenOpen(Of FrmPS_MOD)(
                                                Sub(list)
-                                                   WhenOpen(Of FrmPS_MODD)(
-                                                       Sub(detail)
-                                                           Field(detail, "tbN_DOC_PEREOF").Text = "ДС-1"
-                                                           DocumentJobs.Handler(detail, "BtnAdd_Click", detail, EventArgs.Empty)
-                                                           detail.Close()
-                                                       End Sub)
-                                                   DocumentJobs.Handler(list, "BtnAdd_Click", list, EventArgs.Empty)
+                                                   For Each doc In {"ДС-1", "ДС-2"}
+                                                       WhenOpen(Of FrmPS_MODD)(
+                                                           Sub(detail)
+                                                               Field(detail, "tbN_DOC_PEREOF").Text = doc
+                                                               DocumentJobs.Handler(detail, "BtnAdd_Click", detail, EventArgs.Empty)
+                                                               detail.Close()
+                                                           End Sub)
+                                                       DocumentJobs.Handler(list, "BtnAdd_Click", list, EventArgs.Empty)
+                                                   Next
                                                    list.Close()
                                                End Sub)
                                            DocumentJobs.Handler(card, "BtnPS_MOD_Click", card, EventArgs.Empty)
                                        End Sub))
 
-            Assert.Equal("Информация добавлена.", jobs.Messages.Last())
-            Dim added = jobs.Rows("PS_MOD_SELECT", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a).Rows.Cast(Of DataRow).Single(Function(r) CStr(r("N_PS_MOD")).Trim() = "2")
-            Assert.Equal("ДС-1", CStr(added("N_DOC_PEREOF")))
+            Assert.Equal({"Информация добавлена.", "Информация добавлена."}, jobs.Messages)
+            Dim added = jobs.Rows("PS_MOD_SELECT", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a).Rows.Cast(Of DataRow)
+            Assert.Equal({"1 ДС-1", "2 ДС-2"}, added.Select(Function(r) CStr(r("N_PS_MOD")).Trim() & " " & CStr(r("N_DOC_PEREOF"))).OrderBy(Function(x) x))
         End Using
     End Sub
 
