@@ -160,6 +160,15 @@ Public Class SqlStore
             For Each a In args
                 If Not a.Name.StartsWith("#") Then passed(a.Name) = a.Value
             Next
+            ' PS_UK_CONVERT brings back to 138-И (@PRIZ_138 1) only a contract registered before 01.03.2018; a later one: return 30.
+            If name = "PS_UK_CONVERT" AndAlso passed.ContainsKey("PRIZ_138") AndAlso Normal(passed("PRIZ_138")) = "1" AndAlso passed.ContainsKey("PS_ID") Then
+                Dim registered = Lookup("PS", "PS_ID", passed("PS_ID"), "D_PS")
+                If Not TypeOf registered Is DBNull AndAlso TdsType.ToDate(registered) >= New Date(2018, 3, 1) Then
+                    Dim refused = StatusAnswer(30)
+                    refused.Status = 30
+                    Return refused
+                End If
+            End If
             ' The kinds of contracts are read by type (VK.Vid_KontrRead): 0 all, 1 contracts, 2 credit agreements (3, 4: NarrowedBy); PS_SELECT @TYPE 0 all.
             If (name = "VID_KONTR_SELECT" OrElse name = "PS_SELECT") AndAlso passed.ContainsKey("TYPE") AndAlso Normal(passed("TYPE")) = "0" Then passed.Remove("TYPE")
             Dim narrow = NarrowedBy(name, info, passed)

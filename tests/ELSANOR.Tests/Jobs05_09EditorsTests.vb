@@ -345,6 +345,21 @@ Public Class Jobs05_09EditorsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub UndoConversion_OfAUKRegisteredUnder181I_IsRefused() ' 6.15 (undo)
+        Using jobs As New DocumentJobs(db)
+            Dim a = Registered(jobs)
+            Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+
+            jobs.Answering(Sub() frm.ToUK_ToPS(), DialogResult.Yes)
+
+            Assert.True(jobs.Messages.Count = 2, String.Join(" | ", jobs.Messages))
+            Assert.Contains("Невозможно отменить приведение ПС " & NumberOf(jobs, a), jobs.Messages(1))
+            Assert.Contains("после 01.03.2018, невозможно привести к форме Инструкции Банка России № 138-И", jobs.Messages(1))
+            Assert.Equal("2", CStr(jobs.Rows("UK_SELECT", "@PS_ID", a).Rows(0)("PRIZ_138")))
+        End Using
+    End Sub
+
     ''' <summary>
     ''' What the report viewer shows after a list window's «Просмотр», the print settings read as the program's start
     ''' reads them (the viewers it opened are closed).
