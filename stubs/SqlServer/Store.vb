@@ -115,7 +115,7 @@ Public Class SqlStore
             If name = "GTD_INSERT" Then Return GtdInsert(args)
             If name = "U172_INFO_CHECK_COMPLIANCE" Then Return GasPaymentCheck(args)
             If name = "PS_LIST_SALDO" Then Return SaldoList(args)
-            If name = "DOGOVOR_SELECT_LIST_OPLATA" OrElse name = "UK_OPLATA_SELECT" Then Return PaymentsOf(name, args)
+            If name = "DOGOVOR_SELECT_LIST_OPLATA" OrElse name = "UK_OPLATA_SELECT" OrElse name = "CRP_VBK_OPLATA_138" Then Return PaymentsOf(name, args)
             If name = "GTD_KVIT_SELECT" OrElse name = "STAT_KVIT_SELECT" Then Return FtsReceipts(name, args)
             If name.EndsWith("_LOG_USERS_SELECT") Then Return LogUsers(name.Substring(0, name.Length - "_USERS_SELECT".Length), args)
             Dim journal = EventLog(name, args)
@@ -2132,7 +2132,8 @@ Public Class SqlStore
 
     ''' <summary>DOGOVOR_SELECT_LIST_OPLATA: the payments (OPLATA) of a contract: those of its DOG_ID or of a UK (PS) on it,
     ''' of the version @DOG_NPP (0: all), @TYPE 1 those written off to a UK, 2 the others. UK_OPLATA_SELECT: a UK's payments,
-    ''' OPLATA rows (OPLATA_TYPE 0) and those of its VBK, OPLATA_VBK rows (OPLATA_TYPE 1, OPL_ID their OPL_VBK_ID).</summary>
+    ''' OPLATA rows (OPLATA_TYPE 0) and those of its VBK, OPLATA_VBK rows (OPLATA_TYPE 1, OPL_ID their OPL_VBK_ID); CRP_VBK_OPLATA_138
+    ''' (a credit VBK's operations) the same, those up to @D_CALC, by date.</summary>
     Private Function PaymentsOf(name As String, args As List(Of SqlArg)) As CallResult
         Dim passed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
         For Each a In args
@@ -2141,7 +2142,7 @@ Public Class SqlStore
         Dim arg = Function(n As String) If(passed.ContainsKey(n), Normal(passed(n)), "")
         Dim rowsOf = Function(t As String) If(tables.ContainsKey(t), tables(t).Rows, New List(Of Dictionary(Of String, Object)))
         Dim found As New List(Of Tuple(Of Integer, Dictionary(Of String, Object)))
-        If name = "UK_OPLATA_SELECT" Then
+        If name <> "DOGOVOR_SELECT_LIST_OPLATA" Then
             For Each r In rowsOf("OPLATA").Where(Function(x) Normal(Cell(x, "PS_ID")) = arg("PS_ID"))
                 found.Add(Tuple.Create(0, r))
             Next
@@ -2156,6 +2157,11 @@ Public Class SqlStore
                 If (arg("TYPE") = "1" AndAlso Not toUk) OrElse (arg("TYPE") = "2" AndAlso toUk) Then Continue For
                 found.Add(Tuple.Create(0, r))
             Next
+        End If
+        If name = "CRP_VBK_OPLATA_138" AndAlso passed.ContainsKey("D_CALC") AndAlso Not TypeOf passed("D_CALC") Is DBNull Then
+            Dim calc = TdsType.ToDate(passed("D_CALC")).Date
+            found.RemoveAll(Function(f) Not TypeOf Cell(f.Item2, "D_REFER") Is DBNull AndAlso TdsType.ToDate(Cell(f.Item2, "D_REFER")).Date > calc)
+            found = found.OrderBy(Function(f) If(TypeOf Cell(f.Item2, "D_REFER") Is DBNull, Date.MinValue, TdsType.ToDate(Cell(f.Item2, "D_REFER")))).ToList()
         End If
         Dim cols As New List(Of String)
         If procs.ContainsKey(name) AndAlso procs(name).Sets.Count > 0 Then cols.AddRange(procs(name).Sets(0))

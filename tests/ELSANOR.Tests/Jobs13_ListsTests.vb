@@ -1,0 +1,71 @@
+' Group 13 of notes/jobs.md: the credit agreements' items whose lists the database stand-in answers from its rows
+' (4512-У ЭСКР and ЭККР, the credit VBK of 6406-У line 13), and the journals that open empty.
+Imports System.IO
+Imports System.Reflection
+
+<Collection("Database")>
+Public Class Jobs13_ListsTests
+    Private ReadOnly db As DatabaseFixture
+
+    Public Sub New(db As DatabaseFixture)
+        Me.db = db
+    End Sub
+
+    Private Shared Function Field(Of T)(target As Object, name As String) As T
+        Return CType(target.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(target), T)
+    End Function
+
+    Private Shared Function NewFolder() As String
+        Dim folder = Path.Combine(Path.GetTempPath(), "cb13l_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Return folder
+    End Function
+
+    ''' <summary>A client with one credit agreement (УК of kind 2) registered with this bank; its number is new.</summary>
+    Private Function ClientWithCreditUk(ByRef nPs As String, ByRef psID As Integer) As Integer
+        Dim name = "ООО «Кредит " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@INN", "7701000013", "@TYPE", "U")
+        nPs = (New Random().Next(10000000, 99999999)).ToString() & "/1000/0000/2/1"
+        psID = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", nPs, "@NAMER", name,
+                      "@D_PS", New Date(2024, 2, 1), "@PRIZ_138", "2")
+        Insert(db.ConnectionString(), "IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", client, "@NAMEP", "Lender GmbH", "@KODS", "276", "@NAMES", "ГЕРМАНИЯ")
+        Insert(db.ConnectionString(), "PS_PEREVOD_INSERT", "@PEREVOD_ID", "@RESIDENT_ID", client, "@PS_ID", psID, "@REGNB", "1000/0000",
+               "@D_OFORM_PEREVOD", New Date(2024, 2, 1))
+        Return client
+    End Function
+
+    ' 13.17 6406-У → ВБК (кредитные договоры), строка 13: the credit agreement's payment, entered as the payment editor
+    ' sends it, is written into its VBK's table of operations (CRP_VBK_OPLATA_138 answers the UK's payments).
+    <Fact>
+    Public Sub CreditVbkLine13_WritesTheUksPayment()
+        Dim nPs As String = Nothing, psID As Integer
+        Dim client = ClientWithCreditUk(nPs, psID)
+        Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@PS_ID", psID, "@NPP", 1, "@D_REFER", New Date(2024, 3, 4),
+               "@DIRECTION", "1", "@KODOP", "21100", "@VALP", "978", "@SUMP", 1500D, "@VALK", "978", "@SUMK", 1500D, "@KODS", "276", "@PRIZ_138", "2")
+        Dim folder = NewFolder(), protocols = NewFolder()
+        Dim main = MainWindow()
+        Dim kept = Common.gPathProtokol
+        Common.gPathProtokol = protocols
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmSendCB_s10a)(
+                Sub(f)
+                    Rows(db.ConnectionString(), "VBK_LIST_TO_CB_S8A_INSERT", "@YEAR", CInt(f.cmbYear.Text), "@MONTH", f.cmbMonth.SelectedIndex + 1,
+                         "@DEKADE", f.cmbPeriod.SelectedIndex + 1, "@VBK_TYPE", 1, "@RESIDENT_ID", client, "@PS_ID", psID, "@N_PS", nPs, "@STATUS", 1)
+                    f.tbFilePath.Text = folder
+                    f.btnReport.PerformClick()
+                End Sub)
+                Run(main, "mnuVBKCredit_s10a_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Всего обработано ВБК : 1") AndAlso t.Contains("включено ВБК : 1"))
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathProtokol = kept
+            Rows(db.ConnectionString(), "VBK_LIST_TO_CB_S8A_DELETE", "@RESIDENT_ID", client, "@PS_ID", psID)
+        End Try
+        Dim name = "VBK" & nPs.Substring(0, 8) & "_1000_0000_2_1_1000_0000.xml"
+        Dim xml = File.ReadAllText(Path.Combine(ArjExtracted(Path.Combine(folder, "KR_10000000_" & Format(Common.gBaseDate, "yyMMdd") & ".arj")), name))
+        Assert.Matches("<Table10 [^>]*nRec=""1""", xml)
+        Assert.Contains("<D202>04/03/2024</D202>", xml)
+    End Sub
+
+End Class
