@@ -68,4 +68,78 @@ Public Class Jobs13_ListsTests
         Assert.Contains("<D202>04/03/2024</D202>", xml)
     End Sub
 
+    ' 13.5 4512-У → ЭСКР → Формирование электронных сообщений по УК: the client's credit agreement is listed
+    ' (U4512_LIST_ESKR), chosen, and its ЭСКР written to the folder with a protocol.
+    <Fact>
+    Public Sub Eskr_BuildsTheMessageOfTheChosenUk()
+        Dim nPs As String = Nothing, psID As Integer
+        Dim client = ClientWithCreditUk(nPs, psID)
+        Dim folder = NewFolder(), protocols = NewFolder()
+        Dim listed As New List(Of String)
+        Dim main = MainWindow()
+        Dim keptProtocols = Common.gPathProtokol
+        Common.gPathProtokol = protocols
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm4512U_ESKR)(
+                Sub(f)
+                    Dim residents = Field(Of DataSet)(f, "DS_Residents").Tables(0).Rows.Cast(Of DataRow).ToList()
+                    f.cmbResidents.SelectedIndex = residents.FindIndex(Function(r) CInt(r("RESIDENT_ID")) = client) + 1
+                    f.TbFilePath.Text = folder
+                    f.btnSelect.PerformClick()
+                    listed.AddRange(Field(Of DataSet)(f, "DSXml").Tables(0).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("N_PS"))))
+                    f.btnSelectAll.PerformClick()
+                    f.btnMakeXML.PerformClick()
+                End Sub)
+                Run(main, "mnuESKR_Make_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Сформированы электронные сообщения ( ЭСКР )"))
+            End Using
+            Assert.Equal({nPs}, listed)
+            Dim xml = File.ReadAllText(Path.Combine(folder, VK.MakeXMlFileName_138(nPs)), Text.Encoding.GetEncoding(1251))
+            Assert.Contains("<Pasport>" & nPs & "</Pasport>", xml)
+            Assert.Contains(nPs, File.ReadAllText(Directory.GetFiles(protocols).Single(), Text.Encoding.Default))
+        Finally
+            CloseMainWindow()
+            Common.gPathProtokol = keptProtocols
+        End Try
+    End Sub
+
+    ' 13.13 4512-У → ЭККР → Формирование электронных сообщений c копиями документов по УК: the e-copy of the credit
+    ' agreement is listed (U4512_LIST_ECKR), chosen, and written under its 4512-У name, kept with the copy.
+    <Fact>
+    Public Sub Eckr_WritesTheChosenElectronicCopy()
+        Dim nPs As String = Nothing, psID As Integer
+        Dim client = ClientWithCreditUk(nPs, psID)
+        Dim pdf = Text.Encoding.ASCII.GetBytes("%PDF-1.4 copy of the loan agreement")
+        ' An e-copy stored in the database (TYPE_SAVE 2) of the UK's agreement, as the e-copy editor saves it.
+        Dim filesID = Insert(db.ConnectionString(), "GRAFIC_FILES_INSERT", "@FILES_ID", "@RESIDENT_ID", client, "@TYPE_SAVE", 2,
+                             "@NAME_FILE", "loan.pdf", "@EXTENSION", "pdf", "@PIC", pdf, "@N_PS", nPs, "@DOCUMENT_DATE", New Date(2024, 1, 15),
+                             "@DOCUMENT_NUMBER", "L-1", "@DOCUMENT_PART_NUMBER", 1, "@DOCUMENT_EXT", "pdf")
+        Dim folder = NewFolder(), protocols = NewFolder()
+        Dim main = MainWindow()
+        Dim keptProtocols = Common.gPathProtokol
+        Common.gPathProtokol = protocols
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm4512U_ECKR)(
+                Sub(f)
+                    Dim residents = Field(Of DataSet)(f, "DS_Residents").Tables(0).Rows.Cast(Of DataRow).ToList()
+                    f.cmbResidents.SelectedIndex = residents.FindIndex(Function(r) CInt(r("RESIDENT_ID")) = client) + 1
+                    f.TbFilePath.Text = folder
+                    f.tbD_BEG.Text = "01.01.2024"
+                    f.btnSelect.PerformClick()
+                    f.btnSelectAll.PerformClick()
+                    f.btnMakeEC.PerformClick()
+                End Sub)
+                Run(main, "mnuECKR_Make_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Сформированы электронные сообщения ( ЭККР )"))
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathProtokol = keptProtocols
+        End Try
+        Dim name = VK.MakeECFileName(nPs, "0000", "20240115", "000001", "pdf")
+        Assert.Equal(pdf, File.ReadAllBytes(Path.Combine(folder, name)))
+        Dim copy = Rows(db.ConnectionString(), "GRAFIC_FILES_SELECT_BY_ID", "@RESIDENT_ID", client, "@FILES_ID", filesID).Rows(0)
+        Assert.Equal(name, CStr(copy("EC4512U")))
+    End Sub
+
 End Class
