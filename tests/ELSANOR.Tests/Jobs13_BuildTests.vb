@@ -19,6 +19,14 @@ Public Class Jobs13_BuildTests
         Return folder
     End Function
 
+    ''' <summary>An archive journal's row of the archive made current: its DATE_O as the row and as the journal's field show it.</summary>
+    Private Shared Function Shown(f As Form, grid As DataGrid, dateO As TextBox, arj As String) As String
+        Dim rows = CType(f.GetType().GetField("DS", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), DataSet).Tables(0).Rows.Cast(Of DataRow).ToList()
+        Dim i = rows.FindIndex(Function(r) CStr(r("ARJ_FILENAME")) = arj)
+        grid.CurrentRowIndex = i
+        Return Format(rows(i)("DATE_O"), "dd.MM.yyyy") & " " & dateO.Text
+    End Function
+
     ''' <summary>A client with one contract (УК) registered with this bank; its number is new.</summary>
     Private Function ClientWithUk(ByRef nPs As String, ByRef psID As Integer) As Integer
         Dim name = "ООО «ВБК " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
@@ -274,6 +282,7 @@ Public Class Jobs13_BuildTests
         Dim notepads = Running("notepad.exe")
         Dim main = MainWindow()
         Dim kept = {Common.gPathToZAPROS788P_KA_Secret, Common.gPathToZAPROS788P_ARJ, Common.gPathProtokol, gPathTemp}
+        Dim shownRow As String = Nothing
         Common.gPathToZAPROS788P_KA_Secret = signed
         Common.gPathToZAPROS788P_ARJ = archives
         Common.gPathProtokol = protocols
@@ -286,6 +295,12 @@ Public Class Jobs13_BuildTests
                 End Sub)
                 Run(main, "mnu788P_Zapros_Arj_Click")
                 Assert.True(answers.Texts.Any(Function(t) t.Contains("успешно сформирован")), String.Join(" | ", answers.Texts))
+            End Using
+            ' 13.31 Журнал регистрации архивных файлов shows the archive in its fields (P788_QUERY_ARJ_SELECT answers its columns).
+            Dim arj = Path.GetFileName(Directory.GetFiles(archives).Single())
+            Using answers = New ModalAnswers().Answer(Of Frm788P_ZAPROS_JOURNAL)(Sub(f) shownRow = Shown(f, f.GridDoc, f.tbDATE_O, arj))
+                Run(main, "mnu788P_Zapros_Journal_Click")
+                Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("Ошибка"))
             End Using
         Finally
             CloseMainWindow()
@@ -300,6 +315,7 @@ Public Class Jobs13_BuildTests
         Assert.Equal(before + 1, journal.Count)
         Assert.Equal(Path.GetFileName(archive), CStr(journal(journal.Count - 1)("ARJ_FILENAME")))
         Assert.EndsWith(".txt", Started("notepad.exe", notepads).Single())
+        Assert.Matches("^(\d\d\.\d\d\.\d{4}) \1$", shownRow)
     End Sub
 
     ' 13.34 788-П → ФТС → Формирование архивных файлов с электронными сообщениями: the signed message of the folder, named
@@ -316,6 +332,7 @@ Public Class Jobs13_BuildTests
         Dim notepads = Running("notepad.exe")
         Dim main = MainWindow()
         Dim kept = {Common.gPathToES788P_KA_Secret, Common.gPathToES788P_ARJ, Common.gPathProtokol, gPathTemp}
+        Dim shownRow As String = Nothing
         Common.gPathToES788P_KA_Secret = signed
         Common.gPathToES788P_ARJ = archives
         Common.gPathProtokol = protocols
@@ -328,6 +345,12 @@ Public Class Jobs13_BuildTests
                 End Sub)
                 Run(main, "mnu788P_ES_Arj_Click")
                 Assert.True(answers.Texts.Any(Function(t) t.Contains("успешно сформирован")), String.Join(" | ", answers.Texts))
+            End Using
+            ' 13.35 Журнал регистрации архивных файлов shows the archive in its fields (P788_ES_ARJ_SELECT answers its columns).
+            Dim arj = Path.GetFileName(Directory.GetFiles(archives).Single())
+            Using answers = New ModalAnswers().Answer(Of Frm788P_ES_JOURNAL)(Sub(f) shownRow = Shown(f, f.GridDoc, f.tbDATE_O, arj))
+                Run(main, "mnu788P_ES_Journal_Click")
+                Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("Ошибка"))
             End Using
         Finally
             CloseMainWindow()
@@ -342,6 +365,7 @@ Public Class Jobs13_BuildTests
         Assert.Equal(before + 1, journal.Count)
         Assert.Equal(Path.GetFileName(archive), CStr(journal(journal.Count - 1)("ARJ_FILENAME")))
         Assert.EndsWith(".txt", Started("notepad.exe", notepads).Single())
+        Assert.Matches("^(\d\d\.\d\d\.\d{4}) \1$", shownRow)
     End Sub
 
     ' 13.33 788-П → ФТС → Формирование электронных сообщений с информацией о зачислении: the client's payment the list

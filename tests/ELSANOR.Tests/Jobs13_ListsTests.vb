@@ -12,7 +12,9 @@ Public Class Jobs13_ListsTests
     End Sub
 
     Private Shared Function Field(Of T)(target As Object, name As String) As T
-        Return CType(target.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(target), T)
+        Dim f = target.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance)
+        If f IsNot Nothing Then Return CType(f.GetValue(target), T)
+        Return CType(target.GetType().GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(target), T)
     End Function
 
     Private Shared Function NewFolder() As String
@@ -22,10 +24,10 @@ Public Class Jobs13_ListsTests
     End Function
 
     ''' <summary>A client with one credit agreement (УК of kind 2) registered with this bank; its number is new.</summary>
-    Private Function ClientWithCreditUk(ByRef nPs As String, ByRef psID As Integer) As Integer
+    Private Function ClientWithCreditUk(ByRef nPs As String, ByRef psID As Integer, Optional kind As String = "2") As Integer
         Dim name = "ООО «Кредит " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
         Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@INN", "7701000013", "@TYPE", "U")
-        nPs = (New Random().Next(10000000, 99999999)).ToString() & "/1000/0000/2/1"
+        nPs = (New Random().Next(10000000, 99999999)).ToString() & "/1000/0000/" & kind & "/1"
         psID = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", nPs, "@NAMER", name,
                       "@D_PS", New Date(2024, 2, 1), "@PRIZ_138", "2")
         Insert(db.ConnectionString(), "IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", client, "@NAMEP", "Lender GmbH", "@KODS", "276", "@NAMES", "ГЕРМАНИЯ")
@@ -140,6 +142,56 @@ Public Class Jobs13_ListsTests
         Assert.Equal(pdf, File.ReadAllBytes(Path.Combine(folder, name)))
         Dim copy = Rows(db.ConnectionString(), "GRAFIC_FILES_SELECT_BY_ID", "@RESIDENT_ID", client, "@FILES_ID", filesID).Rows(0)
         Assert.Equal(name, CStr(copy("EC4512U")))
+    End Sub
+
+    ' 13.6 4512-У → ЭСКР → Формирование архивных файлов, then 13.7 Журнал регистрации архивных файлов: the signed
+    ' message is packed into the day's archive and registered; the journal lists that archive and shows it in its fields
+    ' (U4512_ESKR_SELECT answers every column the journal reads).
+    <Fact>
+    Public Sub EskrArchive_IsShownInTheJournal()
+        Dim nPs As String = Nothing, psID As Integer
+        ClientWithCreditUk(nPs, psID, "5")
+        Dim messages = NewFolder(), archives = NewFolder(), protocols = NewFolder()
+        ReadBCCASSET()
+        File.WriteAllText(Path.Combine(messages, VK.MakeXMlFileName_138(nPs)), "<TRANSPORT/>")
+        Dim main = MainWindow()
+        Dim kept = {Common.gPathToESK4512U_KA_Secret, Common.gPathToESK4512U_ARJ, Common.gPathProtokol}
+        Common.gPathToESK4512U_KA_Secret = messages
+        Common.gPathToESK4512U_ARJ = archives
+        Common.gPathProtokol = protocols
+        Dim shown As String = Nothing, texts As List(Of String) = Nothing
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm4512U_ESKR_ARJ)(
+                Sub(f)
+                    f.cmbFIO.Text = "Иванов И.И."
+                    f.tbDOLGNOST.Text = "Начальник отдела"
+                    f.tbTELEFON.Text = "100-00-00"
+                    f.btnSelectAll.PerformClick()
+                    f.btnMakeFile.PerformClick()
+                End Sub)
+                answers.Yes = True
+                Run(main, "mnuESKR_Arj_Click")
+                texts = answers.Texts.ToList()
+            End Using
+            Dim arj = Path.GetFileName(Directory.GetFiles(archives).Single())
+            Using answers = New ModalAnswers().Answer(Of Frm4512U_ESKR_JOURNAL)(
+                Sub(f)
+                    Dim rows = Field(Of DataSet)(f, "DS").Tables(0).Rows.Cast(Of DataRow).ToList()
+                    Dim i = rows.FindIndex(Function(r) CStr(r("ARJFILENAME")) = arj)
+                    f.GridDoc.CurrentRowIndex = i
+                    shown = Format(rows(i)("DATE_O"), "dd.MM.yyyy") & " " & f.tbDATE_O.Text
+                End Sub)
+                Run(main, "mnuESKR_Journal_Click")
+                texts.AddRange(answers.Texts)
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathToESK4512U_KA_Secret = kept(0)
+            Common.gPathToESK4512U_ARJ = kept(1)
+            Common.gPathProtokol = kept(2)
+        End Try
+        Assert.DoesNotContain(texts, Function(t) t.Contains("Ошибка"))
+        Assert.Matches("^(\d\d\.\d\d\.\d{4}) \1$", shown)
     End Sub
 
 End Class
