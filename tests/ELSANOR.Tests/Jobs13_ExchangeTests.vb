@@ -119,34 +119,4 @@ Public Class Jobs13_ExchangeTests
         End Try
     End Sub
 
-
-    ' 14.13 211-П: Журнал регистрации архивных файлов lists the archives, and one is deleted with its queries' link.
-    <Fact>
-    Public Sub FnsArchiveJournal_ListsAndDeletes()
-        ReadBCCASSET()
-        Dim arj = "AFN_" & Guid.NewGuid().ToString("N").Substring(0, 8)
-        Dim id = Insert(db.ConnectionString(), "PR211_ARJ_INSERT", "@ARJ_ID", "@ARJ_FILENAME", arj, "@ARJ_PATH", Path.GetTempPath(),
-                        "@ARJ_D_CREATE", Date.Today, "@FIO", "Иванов И.И.")
-        Dim listed As New List(Of String)
-        Dim main = MainWindow()
-        Using answers = New ModalAnswers().Answer(Of Frm211PR_ARJ_JOURNAL)(
-            Sub(f)
-                For Each r As DataGridViewRow In f.gridDoc.Rows
-                    listed.Add(CStr(r.Cells("ARJ_FILENAME").FormattedValue))
-                Next
-                f.gridDoc.CurrentCell = f.gridDoc.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells("ARJ_ID").Value) = id).Cells("ARJ_FILENAME")
-                f.btnDel.PerformClick()
-            End Sub)
-            answers.Yes = True
-            Try
-                Run(main, "mnu211Pr_ARJ_JOURNAL_Click")
-            Finally
-                CloseMainWindow()
-            End Try
-            Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("Ошибка"))
-        End Using
-        Assert.Contains(arj, listed)
-        Assert.DoesNotContain(Rows(db.ConnectionString(), "PR211_ARJ_SELECT").Rows.Cast(Of DataRow), Function(r) CInt(r("ARJ_ID")) = id)
-    End Sub
-
 End Class

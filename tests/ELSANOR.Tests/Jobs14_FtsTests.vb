@@ -1,5 +1,5 @@
 ' Group 14 of notes/jobs.md: exchange with FTS / FNS, through the main window's own menu handlers and the forms they
-' open (14.5 and 14.13 are in Jobs13_ExchangeTests.vb).
+' open (14.5 is in Jobs13_ExchangeTests.vb).
 Imports System.IO
 Imports System.Reflection
 
@@ -640,7 +640,7 @@ Public Class Jobs14_FtsTests
 
     ' 14.12 211-П: Формирование архивных файлов: the signed queries of the folder are listed and chosen, packed into an
     ' archive in the archive folder (its name is the one the database gives the registered archive) and the query is
-    ' marked with that archive.
+    ' marked with that archive. 14.13 Журнал регистрации архивных файлов then lists that archive, and it is deleted.
     <Fact>
     Public Sub FnsArchives_PackTheChosenQueries()
         ReadBCCASSET()
@@ -680,7 +680,28 @@ Public Class Jobs14_FtsTests
         Dim named = CStr(journal(journal.Count - 1)("ARJ_FILENAME"))
         Assert.Matches("^Z" & Common.gBankBIK.Substring(4, 5) & Format(Date.Today, "yyMMdd") & "\d\d$", named)
         Assert.Equal(named & ".arj", Path.GetFileName(Directory.GetFiles(arjDir).Single()))
-        Assert.NotEqual("", Rows(db.ConnectionString(), "PR211_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("ES_ID").ToString() = CStr(esId))("ARJ_ID").ToString())
+        Dim arjID = Rows(db.ConnectionString(), "PR211_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("ES_ID").ToString() = CStr(esId))("ARJ_ID").ToString()
+        Assert.NotEqual("", arjID)
+        Dim inJournal As New List(Of String)
+        main = MainWindow()
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm211PR_ARJ_JOURNAL)(
+                Sub(f)
+                    For Each r As DataGridViewRow In f.gridDoc.Rows
+                        inJournal.Add(CStr(r.Cells("ARJ_FILENAME").FormattedValue))
+                    Next
+                    f.gridDoc.CurrentCell = f.gridDoc.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("ARJ_ID").Value.ToString() = arjID).Cells("ARJ_FILENAME")
+                    f.btnDel.PerformClick()
+                End Sub)
+                answers.Yes = True
+                Run(main, "mnu211Pr_ARJ_JOURNAL_Click")
+                Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("Ошибка"))
+            End Using
+        Finally
+            CloseMainWindow()
+        End Try
+        Assert.Contains(named, inJournal)
+        Assert.DoesNotContain(Rows(db.ConnectionString(), "PR211_ARJ_SELECT").Rows.Cast(Of DataRow), Function(r) r("ARJ_ID").ToString() = arjID)
     End Sub
 
     ' 14.16 172-У: Формирование архивных файлов: the signed message of a UK with a 172-У request (made in its card) is
