@@ -526,44 +526,6 @@ Public Class Jobs14_FtsTests
         Assert.Contains("Соответствует", protocol)
     End Sub
 
-    ' 14.17 172-У: Журнал регистрации архивных файлов: the archives are listed; the status of one is set, another is
-    ' deleted.
-    <Fact>
-    Public Sub GasArchiveJournal_SetsStatusAndDeletes()
-        ReadBCCASSET()
-        Dim tag = (Date.Now.Ticks Mod 900 + 100).ToString()
-        Dim kept = Insert(db.ConnectionString(), "U172_ES_INSERT", "@FILE_ID", "@ARJFILENAME", "UFTS_" & tag & "_1.arj", "@NUM_F", 1, "@DATE_F", #3/1/2024#, "@DATE_O", #3/1/2024#)
-        Dim deleted = Insert(db.ConnectionString(), "U172_ES_INSERT", "@FILE_ID", "@ARJFILENAME", "UFTS_" & tag & "_2.arj", "@NUM_F", 2, "@DATE_F", #3/2/2024#, "@DATE_O", #3/2/2024#)
-        Dim main = MainWindow()
-        Try
-            Using answers = New ModalAnswers().Answer(Of Frm172U_ES_JOURNAL)(
-                Sub(f)
-                    Dim ts = DirectCast(GetType(Frm172U_ES_JOURNAL).GetField("ts", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), DataGridTableStyle)
-                    Dim fileId = ts.GridColumnStyles.Cast(Of DataGridColumnStyle).ToList().FindIndex(Function(c) c.MappingName = "FILE_ID")
-                    Dim rowOf = Function(id As Integer) Enumerable.Range(0, 1000).First(Function(i) CInt(f.GridDoc(i, fileId)) = id)
-                    f.GridDoc.CurrentRowIndex = rowOf(kept)
-                    f.cmbPR_KVITOK.SelectedIndex = 1
-                    f.tbDATE_O.Text = "05.03.2024"
-                    f.tbPRIM.Text = "Принят ФТС"
-                    f.btnSave.PerformClick()
-                    f.GridDoc.CurrentRowIndex = rowOf(deleted)
-                    f.btnDel.PerformClick()
-                End Sub)
-                answers.Yes = True
-                Run(main, "mnu172U_ES_Journal_Click")
-                Assert.Contains(answers.Texts, Function(t) t.Contains("Изменения внесены в базу данных."))
-            End Using
-        Finally
-            CloseMainWindow()
-        End Try
-        Dim journal = Rows(db.ConnectionString(), "U172_ES_SELECT").Rows.Cast(Of DataRow).ToList()
-        Dim saved = journal.Single(Function(r) r("FILE_ID").ToString() = CStr(kept))
-        Assert.Equal("1", saved("PR_KVITOK").ToString())
-        Assert.Equal("Принят ФТС", saved("PRIM").ToString())
-        Assert.Equal(#3/5/2024#, CDate(saved("DATE_O")))
-        Assert.DoesNotContain(journal, Function(r) r("FILE_ID").ToString() = CStr(deleted))
-    End Sub
-
     ' 14.18 172-У: Приём уведомлений о принятии (непринятии) архивных файлов: a notice of acceptance marks its archive in
     ' the journal, with the notice kept, and is moved into the dated subfolder.
     <Fact>
@@ -706,6 +668,7 @@ Public Class Jobs14_FtsTests
 
     ' 14.16 172-У: Формирование архивных файлов: the signed message of a UK with a 172-У request (made in its card) is
     ' listed with its signature, packed into the day's archive in the archive folder, and the archive is registered.
+    ' 14.17 Журнал регистрации архивных файлов then lists that archive: its status is set, then it is deleted.
     <Fact>
     Public Sub GasArchives_PackTheRequestedUksMessages()
         ReadBCCASSET()
@@ -748,6 +711,34 @@ Public Class Jobs14_FtsTests
         Dim journal = Rows(db.ConnectionString(), "U172_ES_SELECT").Rows
         Assert.Equal(before + 1, journal.Count)
         Assert.Equal(Path.GetFileName(archive), CStr(journal(journal.Count - 1)("ARJFILENAME")))
+        Dim fileID = CInt(journal(journal.Count - 1)("FILE_ID"))
+        Dim sent = Format(journal(journal.Count - 1)("DATE_F"), "dd.MM.yyyy")
+        Dim saved As DataRow = Nothing
+        main = MainWindow()
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm172U_ES_JOURNAL)(
+                Sub(f)
+                    Dim ts = DirectCast(GetType(Frm172U_ES_JOURNAL).GetField("ts", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), DataGridTableStyle)
+                    Dim column = ts.GridColumnStyles.Cast(Of DataGridColumnStyle).ToList().FindIndex(Function(c) c.MappingName = "FILE_ID")
+                    Dim rowOf = Function() Enumerable.Range(0, 1000).First(Function(i) CInt(f.GridDoc(i, column)) = fileID)
+                    f.GridDoc.CurrentRowIndex = rowOf()
+                    f.cmbPR_KVITOK.SelectedIndex = 1
+                    f.tbDATE_O.Text = sent
+                    f.tbPRIM.Text = "Принят ФТС"
+                    f.btnSave.PerformClick()
+                    saved = Rows(db.ConnectionString(), "U172_ES_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CInt(r("FILE_ID")) = fileID)
+                    f.GridDoc.CurrentRowIndex = rowOf()
+                    f.btnDel.PerformClick()
+                End Sub)
+                answers.Yes = True
+                Run(main, "mnu172U_ES_Journal_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Изменения внесены в базу данных."))
+            End Using
+        Finally
+            CloseMainWindow()
+        End Try
+        Assert.Equal({"1", "Принят ФТС", sent}, {saved("PR_KVITOK").ToString(), saved("PRIM").ToString(), Format(saved("DATE_O"), "dd.MM.yyyy")})
+        Assert.DoesNotContain(Rows(db.ConnectionString(), "U172_ES_SELECT").Rows.Cast(Of DataRow), Function(r) CInt(r("FILE_ID")) = fileID)
     End Sub
 
     ''' <summary>
