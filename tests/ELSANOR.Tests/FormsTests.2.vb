@@ -13,19 +13,6 @@ Partial Public Class FormsTests
         Return t
     End Function
 
-    Private Function Insert(procedure As String, key As String, ParamArray values As Object()) As Integer
-        Using con As New SqlConnection(db.ConnectionString())
-            con.Open()
-            Dim cmd As New SqlCommand(procedure, con) With {.CommandType = CommandType.StoredProcedure}
-            For i As Integer = 0 To values.Length - 1 Step 2
-                cmd.Parameters.AddWithValue(CStr(values(i)), values(i + 1))
-            Next
-            cmd.Parameters.Add(key, SqlDbType.Int).Direction = ParameterDirection.Output
-            cmd.ExecuteNonQuery()
-            Return CInt(cmd.Parameters(key).Value)
-        End Using
-    End Function
-
     ' Service menu «Рабочие каталоги»: the form shows the folders in use and keeps the edited ones.
     <Fact>
     Public Sub TunerDir_ShowsAndKeepsTheWorkFolders()
@@ -82,28 +69,6 @@ Partial Public Class FormsTests
             Assert.Equal("8.8", frm.pN_PUNKT)
             Assert.Equal("16.08.2017", frm.pD_ACCEPT_AKT)
         End Using
-    End Sub
-
-    ' 4498-U archive journal, «Прием ИЭС»: an IES of a folder is stored against the archive it names.
-    <Fact>
-    Public Sub EsKvit_StoresTheIesOfItsArchive()
-        Dim arj = Insert("U4498_ARHOS_INSERT", "@ARJ_ID", "@BANK_ID", 1, "@ARJ_FILENAME", "AO0001_0000_20240101_001.ARJ")
-        Dim regnb = BCCAS.Current.Bank.REGNB.Trim
-        Dim folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "IES_" & Guid.NewGuid().ToString("N"))).FullName
-        File.WriteAllText(Path.Combine(folder, "UV_1.xml"),
-            "<UV><IDNOR>" & regnb.Substring(0, 4) & "_" & regnb.Substring(5, 4) & "</IDNOR><ARH>AO0001_0000_20240101_001.ARJ</ARH>" &
-            "<REZ_ARH>Архивный файл не принят</REZ_ARH><DATE_UV>10.01.2024</DATE_UV><TIME_UV>12:00:00</TIME_UV><OPER>Петров</OPER><TEL_OPER>1</TEL_OPER></UV>")
-        Using frm As New Frm4498U_ES_KVIT
-            frm.Show()
-            frm.tbPathToKVIT.Text = folder
-            frm.btnSelect.PerformClick()
-            Assert.Equal(1, frm.GridDoc.RowCount)
-            Assert.Equal(1, frm.SaveKvitok())
-            Assert.Equal("Не принят", frm.GridDoc.Rows(0).Cells("RESULT").Value)
-        End Using
-        Dim stored = Query("EXECUTE U4498_ARHOS_SELECT @BANK_ID = 1").Rows.Cast(Of DataRow).Single(Function(r) CInt(r("ARJ_ID")) = arj)
-        Assert.Equal("2", stored("KVIT_REZ_ARH").ToString)
-        Assert.Equal("Петров", stored("KVIT_OPER").ToString)
     End Sub
 
 End Class

@@ -93,7 +93,8 @@ Public Class Jobs13_BuildTests
         Dim closed = New Date(2019, 1, 1).AddDays(New Random().Next(0, 1500))
         Rows(db.ConnectionString(), "UK_CLOSE", "@PS_ID", psID, "@RESIDENT_ID", client, "@D_CLOSE", closed, "@O_CLOSE", "6.1.1", "@UID", BCCAS.Current.User.UID)
         Dim number = 1 + Rows(db.ConnectionString(), "SEND_LOG_VBK_4212U_SELECT").Rows.Cast(Of DataRow).
-            Where(Function(r) Not IsDBNull(r("D_SEND")) AndAlso CDate(r("D_SEND")).Date = Date.Today).Select(Function(r) CInt(r("ARJ_NPP"))).DefaultIfEmpty(0).Max()
+            Where(Function(r) Not IsDBNull(r("D_SEND")) AndAlso CDate(r("D_SEND")).Date = Date.Today AndAlso r.Table.Columns.Contains("ARJ_NPP") AndAlso Not IsDBNull(r("ARJ_NPP"))).
+            Select(Function(r) CInt(r("ARJ_NPP"))).DefaultIfEmpty(0).Max()
         Dim protocols = NewFolder()
         Dim listed As New List(Of String)
         Dim written As String = Nothing, archive As String = Nothing
@@ -522,6 +523,8 @@ Public Class Jobs13_BuildTests
     ' 13.25 4498-У → Формирование ЭС и архивных файлов: the decade's violation not yet sent goes into a new archive that the
     ' database registers with its message: the message is written under its name into the day's folder, declared utf-8,
     ' packed into the registered archive in the archive folder, and the protocol lists the violation with its counts.
+    ' 13.26 Журнал регистрации архивных файлов ЭС then lists that archive; «Прием ИЭС» stores the CB's IES on it, and the
+    ' archive is deleted.
     <Fact>
     Public Sub ViolationsMessage_WritesTheMessageAndPacksItIntoTheArchive()
         ReadBCCASSET()
@@ -570,6 +573,42 @@ Public Class Jobs13_BuildTests
         Assert.Contains(nPs, protocol)
         Assert.Contains("Иванов Иван", protocol)
         Assert.Equal(CInt(archive("ARJ_ID")), CInt(Rows(db.ConnectionString(), "VIOLATIONS_SELECT", "@RESIDENT_ID", client).Rows(0)("ARJ_ID")))
+        Dim id = CInt(archive("ARJ_ID")), arj = CStr(archive("ARJ_FILENAME"))
+        Dim regnb = BCCAS.Current.Bank.REGNB.Trim
+        Dim ies = NewFolder()
+        File.WriteAllText(Path.Combine(ies, "UV_1.xml"),
+            "<UV><IDNOR>" & regnb.Substring(0, 4) & "_" & regnb.Substring(5, 4) & "</IDNOR><ARH>" & arj & "</ARH>" &
+            "<REZ_ARH>Архивный файл не принят</REZ_ARH><DATE_UV>10.01.2024</DATE_UV><TIME_UV>12:00:00</TIME_UV><OPER>Петров</OPER><TEL_OPER>1</TEL_OPER></UV>")
+        Dim listed As New List(Of String), stored As DataRow = Nothing
+        main = MainWindow()
+        Try
+            Using answers = New ModalAnswers().
+                Answer(Of Frm4498U_ES_KVIT)(
+                    Sub(f)
+                        f.tbPathToKVIT.Text = ies
+                        f.btnSelect.PerformClick()
+                        f.btnSaveKvitok.PerformClick()
+                    End Sub).
+                Answer(Of Frm4498U_ARHOS_JOURNAL)(
+                    Sub(f)
+                        Dim grid = CType(f.GridDoc, DataGridView)
+                        listed.AddRange(grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("ARJ_FILENAME").Value)))
+                        f.btnKVITOK.PerformClick()
+                        stored = Rows(db.ConnectionString(), "U4498_ARHOS_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CInt(r("ARJ_ID")) = id)
+                        grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells("ARJ_ID").Value) = id).Cells("ARJ_FILENAME")
+                        f.btnDel.PerformClick()
+                    End Sub)
+                answers.Yes = True
+                Run(main, "mnuARH_ES_Journal_Click")
+                Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("Ошибка"))
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Сохранено ИЭС: 1."))
+            End Using
+        Finally
+            CloseMainWindow()
+        End Try
+        Assert.Contains(arj, listed)
+        Assert.Equal({"2", "Петров", "UV_1.xml"}, {stored("KVIT_REZ_ARH").ToString(), stored("KVIT_OPER").ToString(), stored("KVIT_FILENAME").ToString()})
+        Assert.DoesNotContain(Rows(db.ConnectionString(), "U4498_ARHOS_SELECT").Rows.Cast(Of DataRow), Function(r) CInt(r("ARJ_ID")) = id)
     End Sub
 
     ' 11.2 Форма 0409665 → «Подробности расчёта»: the lines of the report the database lists are offered; for a line of

@@ -400,34 +400,6 @@ Public Class Jobs13_CbExchangeTests
         Assert.Contains(CInt(saved("VIOLATION_ID")), listed)
     End Sub
 
-    ' 13.26 4498-У → Журнал регистрации архивных файлов ЭС: the registered ES archive is listed and deleted.
-    <Fact>
-    Public Sub EsArchiveJournal_ListsAndDeletes()
-        ReadBCCASSET()
-        Dim arj = "AO" & New Random().Next(1000, 9999) & "_0000_20261201_001.ARJ"
-        Dim id = Insert(db.ConnectionString(), "U4498_ARHOS_INSERT", "@ARJ_ID", "@ARJ_FILENAME", arj, "@YEAR", "2026", "@MONTH", "12",
-                        "@DECADE", 1, "@NUM_ARJ", 1, "@DATE_F", New Date(2026, 12, 1), "@DATE_O", New Date(2026, 12, 1))
-        Dim listed As New List(Of String)
-        Dim main = MainWindow()
-        Using answers = New ModalAnswers().Answer(Of Frm4498U_ARHOS_JOURNAL)(
-            Sub(f)
-                Dim grid = CType(f.GridDoc, DataGridView)
-                listed.AddRange(grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("ARJ_FILENAME").Value)))
-                grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells("ARJ_ID").Value) = id).Cells("ARJ_FILENAME")
-                f.btnDel.PerformClick()
-            End Sub)
-            answers.Yes = True
-            Try
-                Run(main, "mnuARH_ES_Journal_Click")
-            Finally
-                CloseMainWindow()
-            End Try
-            Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("Ошибка"))
-        End Using
-        Assert.Contains(arj, listed)
-        Assert.DoesNotContain(Rows(db.ConnectionString(), "U4498_ARHOS_SELECT").Rows.Cast(Of DataRow), Function(r) CInt(r("ARJ_ID")) = id)
-    End Sub
-
     ' 13.4 (receipts) 4512-У → ЭСВТ → Приём квитанций о принятии (непринятии) ЭСВТ: the CB's receipt that one message
     ' was not accepted marks that message with the receipt stored. (13.8, 13.12, 13.16, 13.32, 13.36 likewise.)
     <Fact>
