@@ -106,11 +106,13 @@ Public Class Jobs13_ListsTests
     End Sub
 
     ' 13.13 4512-У → ЭККР → Формирование электронных сообщений c копиями документов по УК: the e-copy of the credit
-    ' agreement is listed (U4512_LIST_ECKR), chosen, and written under its 4512-У name, kept with the copy.
+    ' agreement is listed (U4512_LIST_ECKR), chosen, and written under its 4512-У name, kept with the copy. 13.14
+    ' Формирование архивных файлов packs it into the day's archive, and 13.15 Журнал регистрации архивных файлов shows
+    ' that archive in its fields (U4512_ECKR_SELECT answers every column the journal reads).
     <Fact>
     Public Sub Eckr_WritesTheChosenElectronicCopy()
         Dim nPs As String = Nothing, psID As Integer
-        Dim client = ClientWithCreditUk(nPs, psID)
+        Dim client = ClientWithCreditUk(nPs, psID, "5")
         Dim pdf = Text.Encoding.ASCII.GetBytes("%PDF-1.4 copy of the loan agreement")
         ' An e-copy stored in the database (TYPE_SAVE 2) of the UK's agreement, as the e-copy editor saves it.
         Dim filesID = Insert(db.ConnectionString(), "GRAFIC_FILES_INSERT", "@FILES_ID", "@RESIDENT_ID", client, "@TYPE_SAVE", 2,
@@ -142,6 +144,45 @@ Public Class Jobs13_ListsTests
         Assert.Equal(pdf, File.ReadAllBytes(Path.Combine(folder, name)))
         Dim copy = Rows(db.ConnectionString(), "GRAFIC_FILES_SELECT_BY_ID", "@RESIDENT_ID", client, "@FILES_ID", filesID).Rows(0)
         Assert.Equal(name, CStr(copy("EC4512U")))
+        File.WriteAllText(Path.Combine(folder, name & "." & [GLOBAL].gExpUKEP), "signature")
+        Dim archives = NewFolder(), texts As New List(Of String), shown As String = Nothing
+        main = MainWindow()
+        Dim kept = {Common.gPathToECK4512U_KA_Secret, Common.gPathToECK4512U_ARJ, gPathTemp}
+        Common.gPathToECK4512U_KA_Secret = folder
+        Common.gPathToECK4512U_ARJ = archives
+        gPathTemp = NewFolder()
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm4512U_ECKR_ARJ)(
+                Sub(f)
+                    f.cmbFIO.Text = "Иванов И.И."
+                    f.tbDOLGNOST.Text = "Начальник отдела"
+                    f.tbTELEFON.Text = "100-00-00"
+                    f.btnSelectAll.PerformClick()
+                    f.btnMakeFile.PerformClick()
+                End Sub)
+                answers.Yes = True
+                Run(main, "mnuECKR_Arj_Click")
+                texts.AddRange(answers.Texts)
+            End Using
+            Dim arj = Path.GetFileName(Directory.GetFiles(archives).Single())
+            Using answers = New ModalAnswers().Answer(Of Frm4512U_ECKR_JOURNAL)(
+                Sub(f)
+                    Dim rows = Field(Of DataSet)(f, "DS").Tables(0).Rows.Cast(Of DataRow).ToList()
+                    Dim i = rows.FindIndex(Function(r) CStr(r("ARJFILENAME")) = arj)
+                    f.GridDoc.CurrentRowIndex = i
+                    shown = Format(rows(i)("DATE_O"), "dd.MM.yyyy") & " " & f.tbDATE_O.Text
+                End Sub)
+                Run(main, "mnuEСKR_Journal_Click")
+                texts.AddRange(answers.Texts)
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathToECK4512U_KA_Secret = kept(0)
+            Common.gPathToECK4512U_ARJ = kept(1)
+            gPathTemp = kept(2)
+        End Try
+        Assert.DoesNotContain(texts, Function(t) t.Contains("Ошибка"))
+        Assert.Matches("^(\d\d\.\d\d\.\d{4}) \1$", shown)
     End Sub
 
     ' 13.6 4512-У → ЭСКР → Формирование архивных файлов, then 13.7 Журнал регистрации архивных файлов: the signed
