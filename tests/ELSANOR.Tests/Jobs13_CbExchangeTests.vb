@@ -215,7 +215,9 @@ Public Class Jobs13_CbExchangeTests
     End Sub
 
     ' 13.9 4512-У → ЭКВТ → Формирование электронных сообщений c копиями документов по УК: the chosen e-copy of the UK's
-    ' document is written under its 4512-У name and the name kept with the copy. (13.13 ЭККР takes the same path.)
+    ' document is written under its 4512-У name and the name kept with the copy; 13.10 Формирование архивных файлов
+    ' packs it into the day's archive, and 13.11 Журнал регистрации архивных файлов shows that archive in its fields
+    ' (U4512_ECVT_SELECT answers every column the journal reads). (13.13-13.15 ЭККР: Jobs13_ListsTests.)
     <Fact>
     Public Sub Ecvt_WritesTheChosenElectronicCopy()
         Dim nPs As String = Nothing, psID As Integer
@@ -252,6 +254,47 @@ Public Class Jobs13_CbExchangeTests
         Dim copy = Rows(db.ConnectionString(), "GRAFIC_FILES_SELECT_BY_ID", "@RESIDENT_ID", client, "@FILES_ID", filesID).Rows(0)
         Assert.Equal(name, CStr(copy("EC4512U")))
         Assert.Contains(name, File.ReadAllText(Directory.GetFiles(protocols, "ECVT*.txt").Single(), Text.Encoding.Default))
+        File.WriteAllText(Path.Combine(folder, name & "." & [GLOBAL].gExpUKEP), "signature")
+        Dim archives = NewFolder(), texts As New List(Of String), shown As String = Nothing
+        main = MainWindow()
+        Dim kept = {Common.gPathToECC4512U_KA_Secret, Common.gPathToECC4512U_ARJ, gPathTemp, Common.gPathProtokol}
+        Common.gPathProtokol = protocols
+        Common.gPathToECC4512U_KA_Secret = folder
+        Common.gPathToECC4512U_ARJ = archives
+        gPathTemp = NewFolder()
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm4512U_ECVT_ARJ)(
+                Sub(f)
+                    f.cmbFIO.Text = "Иванов И.И."
+                    f.tbDOLGNOST.Text = "Начальник отдела"
+                    f.tbTELEFON.Text = "100-00-00"
+                    f.btnSelectAll.PerformClick()
+                    f.btnMakeFile.PerformClick()
+                End Sub)
+                answers.Yes = True
+                Run(main, "mnuECVT_Arj_Click")
+                texts.AddRange(answers.Texts)
+            End Using
+            Dim arj = Path.GetFileName(Directory.GetFiles(archives).Single())
+            Using answers = New ModalAnswers().Answer(Of Frm4512U_ECVT_JOURNAL)(
+                Sub(f)
+                    Dim rows = Field(Of DataSet)(f, "DS").Tables(0).Rows.Cast(Of DataRow).ToList()
+                    Dim i = rows.FindIndex(Function(r) CStr(r("ARJFILENAME")) = arj)
+                    f.GridDoc.CurrentRowIndex = i
+                    shown = Format(rows(i)("DATE_O"), "dd.MM.yyyy") & " " & f.tbDATE_O.Text
+                End Sub)
+                Run(main, "mnuEСVT_Journal_Click")
+                texts.AddRange(answers.Texts)
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathToECC4512U_KA_Secret = kept(0)
+            Common.gPathToECC4512U_ARJ = kept(1)
+            gPathTemp = kept(2)
+            Common.gPathProtokol = kept(3)
+        End Try
+        Assert.DoesNotContain(texts, Function(t) t.Contains("Ошибка"))
+        Assert.Matches("^(\d\d\.\d\d\.\d{4}) \1$", shown)
     End Sub
 
     ' 13.2 4512-У → ЭСВТ → Формирование архивных файлов: the signed messages are listed and packed into the day's
