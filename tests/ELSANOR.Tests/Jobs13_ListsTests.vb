@@ -36,14 +36,18 @@ Public Class Jobs13_ListsTests
         Return client
     End Function
 
-    ' 13.17 6406-У → ВБК (кредитные договоры), строка 13: the credit agreement's payment, entered as the payment editor
-    ' sends it, is written into its VBK's table of operations (CRP_VBK_OPLATA_138 answers the UK's payments).
+    ' 13.17 6406-У → ВБК (кредитные договоры), строка 13: the credit agreement's payment and PD, entered as their editors
+    ' send them, are written into its VBK's tables of operations and of documents (CRP_VBK_OPLATA_138 answers the UK's
+    ' payments, CRP_VBK_CONFIRM_138_FOR_XML its PD).
     <Fact>
     Public Sub CreditVbkLine13_WritesTheUksPayment()
         Dim nPs As String = Nothing, psID As Integer
         Dim client = ClientWithCreditUk(nPs, psID)
         Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@PS_ID", psID, "@NPP", 1, "@D_REFER", New Date(2024, 3, 4),
                "@DIRECTION", "1", "@KODOP", "21100", "@VALP", "978", "@SUMP", 1500D, "@VALK", "978", "@SUMK", 1500D, "@KODS", "276", "@PRIZ_138", "2")
+        Rows(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@RESIDENT_ID", client, "@PS_ID", psID, "@SPR_ID", 1, "@NPP", 1, "@KODD", "01_3", "@DIRECTION", 1,
+             "@D_PRED", #3/12/2024#, "@D_DOC", #3/11/2024#, "@N_GTD", "10702010/110324/0000333", "@SUMP", 1500D, "@VALP", "978", "@SUMK", 1500D,
+             "@UID", BCCAS.Current.User.UID, "@RC", 0)
         Dim folder = NewFolder(), protocols = NewFolder()
         Dim main = MainWindow()
         Dim kept = Common.gPathProtokol
@@ -68,6 +72,8 @@ Public Class Jobs13_ListsTests
         Dim xml = File.ReadAllText(Path.Combine(ArjExtracted(Path.Combine(folder, "KR_10000000_" & Format(Common.gBaseDate, "yyMMdd") & ".arj")), name))
         Assert.Matches("<Table10 [^>]*nRec=""1""", xml)
         Assert.Contains("<D202>04/03/2024</D202>", xml)
+        Assert.Matches("<Table11 [^>]*nRec=""1""", xml)
+        Assert.Contains("<D302>10702010/110324/0000333</D302>", xml)
     End Sub
 
     ' 13.5 4512-У → ЭСКР → Формирование электронных сообщений по УК: the client's credit agreement is listed
