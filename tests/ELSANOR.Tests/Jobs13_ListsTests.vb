@@ -1,0 +1,244 @@
+' Group 13 of notes/jobs.md: the credit agreements' items whose lists the database stand-in answers from its rows
+' (4512-У ЭСКР and ЭККР, the credit VBK of 6406-У line 13), and the journals that open empty.
+Imports System.IO
+Imports System.Reflection
+
+<Collection("Database")>
+Public Class Jobs13_ListsTests
+    Private ReadOnly db As DatabaseFixture
+
+    Public Sub New(db As DatabaseFixture)
+        Me.db = db
+    End Sub
+
+    Private Shared Function Field(Of T)(target As Object, name As String) As T
+        Dim f = target.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance)
+        If f IsNot Nothing Then Return CType(f.GetValue(target), T)
+        Return CType(target.GetType().GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(target), T)
+    End Function
+
+    Private Shared Function NewFolder() As String
+        Dim folder = Path.Combine(Path.GetTempPath(), "cb13l_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Return folder
+    End Function
+
+    ''' <summary>A client with one credit agreement (УК of kind 2) registered with this bank; its number is new.</summary>
+    Private Function ClientWithCreditUk(ByRef nPs As String, ByRef psID As Integer, Optional kind As String = "2") As Integer
+        Dim name = "ООО «Кредит " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@INN", "7701000013", "@TYPE", "U")
+        nPs = (New Random().Next(10000000, 99999999)).ToString() & "/1000/0000/" & kind & "/1"
+        psID = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", nPs, "@NAMER", name,
+                      "@D_PS", New Date(2024, 2, 1), "@PRIZ_138", "2")
+        Insert(db.ConnectionString(), "IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", client, "@NAMEP", "Lender GmbH", "@KODS", "276", "@NAMES", "ГЕРМАНИЯ")
+        Insert(db.ConnectionString(), "PS_PEREVOD_INSERT", "@PEREVOD_ID", "@RESIDENT_ID", client, "@PS_ID", psID, "@REGNB", "1000/0000",
+               "@D_OFORM_PEREVOD", New Date(2024, 2, 1))
+        Return client
+    End Function
+
+    ' 13.17 6406-У → ВБК (кредитные договоры), строка 13: the credit agreement's payment and PD, entered as their editors
+    ' send them, are written into its VBK's tables of operations and of documents (CRP_VBK_OPLATA_138 answers the UK's
+    ' payments, CRP_VBK_CONFIRM_138_FOR_XML its PD).
+    <Fact>
+    Public Sub CreditVbkLine13_WritesTheUksPayment()
+        Dim nPs As String = Nothing, psID As Integer
+        Dim client = ClientWithCreditUk(nPs, psID)
+        Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@PS_ID", psID, "@NPP", 1, "@D_REFER", New Date(2024, 3, 4),
+               "@DIRECTION", "1", "@KODOP", "21100", "@VALP", "978", "@SUMP", 1500D, "@VALK", "978", "@SUMK", 1500D, "@KODS", "276", "@PRIZ_138", "2")
+        Rows(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@RESIDENT_ID", client, "@PS_ID", psID, "@SPR_ID", 1, "@NPP", 1, "@KODD", "01_3", "@DIRECTION", 1,
+             "@D_PRED", #3/12/2024#, "@D_DOC", #3/11/2024#, "@N_GTD", "10702010/110324/0000333", "@SUMP", 1500D, "@VALP", "978", "@SUMK", 1500D,
+             "@UID", BCCAS.Current.User.UID, "@RC", 0)
+        Dim folder = NewFolder(), protocols = NewFolder()
+        Dim main = MainWindow()
+        Dim kept = Common.gPathProtokol
+        Common.gPathProtokol = protocols
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmSendCB_s10a)(
+                Sub(f)
+                    Rows(db.ConnectionString(), "VBK_LIST_TO_CB_S8A_INSERT", "@YEAR", CInt(f.cmbYear.Text), "@MONTH", f.cmbMonth.SelectedIndex + 1,
+                         "@DEKADE", f.cmbPeriod.SelectedIndex + 1, "@VBK_TYPE", 1, "@RESIDENT_ID", client, "@PS_ID", psID, "@N_PS", nPs, "@STATUS", 1)
+                    f.tbFilePath.Text = folder
+                    f.btnReport.PerformClick()
+                End Sub)
+                Run(main, "mnuVBKCredit_s10a_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Всего обработано ВБК : 1") AndAlso t.Contains("включено ВБК : 1"))
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathProtokol = kept
+            Rows(db.ConnectionString(), "VBK_LIST_TO_CB_S8A_DELETE", "@RESIDENT_ID", client, "@PS_ID", psID)
+        End Try
+        Dim name = "VBK" & nPs.Substring(0, 8) & "_1000_0000_2_1_1000_0000.xml"
+        Dim xml = File.ReadAllText(Path.Combine(ArjExtracted(Path.Combine(folder, "KR_10000000_" & Format(Common.gBaseDate, "yyMMdd") & ".arj")), name))
+        Assert.Matches("<Table10 [^>]*nRec=""1""", xml)
+        Assert.Contains("<D202>04/03/2024</D202>", xml)
+        Assert.Matches("<Table11 [^>]*nRec=""1""", xml)
+        Assert.Contains("<D302>10702010/110324/0000333</D302>", xml)
+    End Sub
+
+    ' 13.5 4512-У → ЭСКР → Формирование электронных сообщений по УК: the client's credit agreement is listed
+    ' (U4512_LIST_ESKR), chosen, and its ЭСКР written to the folder with a protocol.
+    <Fact>
+    Public Sub Eskr_BuildsTheMessageOfTheChosenUk()
+        Dim nPs As String = Nothing, psID As Integer
+        Dim client = ClientWithCreditUk(nPs, psID)
+        Dim folder = NewFolder(), protocols = NewFolder()
+        Dim listed As New List(Of String)
+        Dim main = MainWindow()
+        Dim keptProtocols = Common.gPathProtokol
+        Common.gPathProtokol = protocols
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm4512U_ESKR)(
+                Sub(f)
+                    Dim residents = Field(Of DataSet)(f, "DS_Residents").Tables(0).Rows.Cast(Of DataRow).ToList()
+                    f.cmbResidents.SelectedIndex = residents.FindIndex(Function(r) CInt(r("RESIDENT_ID")) = client) + 1
+                    f.TbFilePath.Text = folder
+                    f.btnSelect.PerformClick()
+                    listed.AddRange(Field(Of DataSet)(f, "DSXml").Tables(0).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("N_PS"))))
+                    f.btnSelectAll.PerformClick()
+                    f.btnMakeXML.PerformClick()
+                End Sub)
+                Run(main, "mnuESKR_Make_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Сформированы электронные сообщения ( ЭСКР )"))
+            End Using
+            Assert.Equal({nPs}, listed)
+            Dim xml = File.ReadAllText(Path.Combine(folder, VK.MakeXMlFileName_138(nPs)), Text.Encoding.GetEncoding(1251))
+            Assert.Contains("<Pasport>" & nPs & "</Pasport>", xml)
+            Assert.Contains(nPs, File.ReadAllText(Directory.GetFiles(protocols).Single(), Text.Encoding.Default))
+        Finally
+            CloseMainWindow()
+            Common.gPathProtokol = keptProtocols
+        End Try
+    End Sub
+
+    ' 13.13 4512-У → ЭККР → Формирование электронных сообщений c копиями документов по УК: the e-copy of the credit
+    ' agreement is listed (U4512_LIST_ECKR), chosen, and written under its 4512-У name, kept with the copy. 13.14
+    ' Формирование архивных файлов packs it into the day's archive, and 13.15 Журнал регистрации архивных файлов shows
+    ' that archive in its fields (U4512_ECKR_SELECT answers every column the journal reads).
+    <Fact>
+    Public Sub Eckr_WritesTheChosenElectronicCopy()
+        Dim nPs As String = Nothing, psID As Integer
+        Dim client = ClientWithCreditUk(nPs, psID, "5")
+        Dim pdf = Text.Encoding.ASCII.GetBytes("%PDF-1.4 copy of the loan agreement")
+        ' An e-copy stored in the database (TYPE_SAVE 2) of the UK's agreement, as the e-copy editor saves it.
+        Dim filesID = Insert(db.ConnectionString(), "GRAFIC_FILES_INSERT", "@FILES_ID", "@RESIDENT_ID", client, "@TYPE_SAVE", 2,
+                             "@NAME_FILE", "loan.pdf", "@EXTENSION", "pdf", "@PIC", pdf, "@N_PS", nPs, "@DOCUMENT_DATE", New Date(2024, 1, 15),
+                             "@DOCUMENT_NUMBER", "L-1", "@DOCUMENT_PART_NUMBER", 1, "@DOCUMENT_EXT", "pdf")
+        Dim folder = NewFolder(), protocols = NewFolder()
+        Dim main = MainWindow()
+        Dim keptProtocols = Common.gPathProtokol
+        Common.gPathProtokol = protocols
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm4512U_ECKR)(
+                Sub(f)
+                    Dim residents = Field(Of DataSet)(f, "DS_Residents").Tables(0).Rows.Cast(Of DataRow).ToList()
+                    f.cmbResidents.SelectedIndex = residents.FindIndex(Function(r) CInt(r("RESIDENT_ID")) = client) + 1
+                    f.TbFilePath.Text = folder
+                    f.tbD_BEG.Text = "01.01.2024"
+                    f.btnSelect.PerformClick()
+                    f.btnSelectAll.PerformClick()
+                    f.btnMakeEC.PerformClick()
+                End Sub)
+                Run(main, "mnuECKR_Make_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Сформированы электронные сообщения ( ЭККР )"))
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathProtokol = keptProtocols
+        End Try
+        Dim name = VK.MakeECFileName(nPs, "0000", "20240115", "000001", "pdf")
+        Assert.Equal(pdf, File.ReadAllBytes(Path.Combine(folder, name)))
+        Dim copy = Rows(db.ConnectionString(), "GRAFIC_FILES_SELECT_BY_ID", "@RESIDENT_ID", client, "@FILES_ID", filesID).Rows(0)
+        Assert.Equal(name, CStr(copy("EC4512U")))
+        File.WriteAllText(Path.Combine(folder, name & "." & [GLOBAL].gExpUKEP), "signature")
+        Dim archives = NewFolder(), texts As New List(Of String), shown As String = Nothing
+        main = MainWindow()
+        Dim kept = {Common.gPathToECK4512U_KA_Secret, Common.gPathToECK4512U_ARJ, gPathTemp}
+        Common.gPathToECK4512U_KA_Secret = folder
+        Common.gPathToECK4512U_ARJ = archives
+        gPathTemp = NewFolder()
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm4512U_ECKR_ARJ)(
+                Sub(f)
+                    f.cmbFIO.Text = "Иванов И.И."
+                    f.tbDOLGNOST.Text = "Начальник отдела"
+                    f.tbTELEFON.Text = "100-00-00"
+                    f.btnSelectAll.PerformClick()
+                    f.btnMakeFile.PerformClick()
+                End Sub)
+                answers.Yes = True
+                Run(main, "mnuECKR_Arj_Click")
+                texts.AddRange(answers.Texts)
+            End Using
+            Dim arj = Path.GetFileName(Directory.GetFiles(archives).Single())
+            Using answers = New ModalAnswers().Answer(Of Frm4512U_ECKR_JOURNAL)(
+                Sub(f)
+                    Dim rows = Field(Of DataSet)(f, "DS").Tables(0).Rows.Cast(Of DataRow).ToList()
+                    Dim i = rows.FindIndex(Function(r) CStr(r("ARJFILENAME")) = arj)
+                    f.GridDoc.CurrentRowIndex = i
+                    shown = Format(rows(i)("DATE_O"), "dd.MM.yyyy") & " " & f.tbDATE_O.Text
+                End Sub)
+                Run(main, "mnuEСKR_Journal_Click")
+                texts.AddRange(answers.Texts)
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathToECK4512U_KA_Secret = kept(0)
+            Common.gPathToECK4512U_ARJ = kept(1)
+            gPathTemp = kept(2)
+        End Try
+        Assert.DoesNotContain(texts, Function(t) t.Contains("Ошибка"))
+        Assert.Matches("^(\d\d\.\d\d\.\d{4}) \1$", shown)
+    End Sub
+
+    ' 13.6 4512-У → ЭСКР → Формирование архивных файлов, then 13.7 Журнал регистрации архивных файлов: the signed
+    ' message is packed into the day's archive and registered; the journal lists that archive and shows it in its fields
+    ' (U4512_ESKR_SELECT answers every column the journal reads).
+    <Fact>
+    Public Sub EskrArchive_IsShownInTheJournal()
+        Dim nPs As String = Nothing, psID As Integer
+        ClientWithCreditUk(nPs, psID, "5")
+        Dim messages = NewFolder(), archives = NewFolder(), protocols = NewFolder()
+        ReadBCCASSET()
+        File.WriteAllText(Path.Combine(messages, VK.MakeXMlFileName_138(nPs)), "<TRANSPORT/>")
+        Dim main = MainWindow()
+        Dim kept = {Common.gPathToESK4512U_KA_Secret, Common.gPathToESK4512U_ARJ, Common.gPathProtokol}
+        Common.gPathToESK4512U_KA_Secret = messages
+        Common.gPathToESK4512U_ARJ = archives
+        Common.gPathProtokol = protocols
+        Dim shown As String = Nothing, texts As List(Of String) = Nothing
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm4512U_ESKR_ARJ)(
+                Sub(f)
+                    f.cmbFIO.Text = "Иванов И.И."
+                    f.tbDOLGNOST.Text = "Начальник отдела"
+                    f.tbTELEFON.Text = "100-00-00"
+                    f.btnSelectAll.PerformClick()
+                    f.btnMakeFile.PerformClick()
+                End Sub)
+                answers.Yes = True
+                Run(main, "mnuESKR_Arj_Click")
+                texts = answers.Texts.ToList()
+            End Using
+            Dim arj = Path.GetFileName(Directory.GetFiles(archives).Single())
+            Using answers = New ModalAnswers().Answer(Of Frm4512U_ESKR_JOURNAL)(
+                Sub(f)
+                    Dim rows = Field(Of DataSet)(f, "DS").Tables(0).Rows.Cast(Of DataRow).ToList()
+                    Dim i = rows.FindIndex(Function(r) CStr(r("ARJFILENAME")) = arj)
+                    f.GridDoc.CurrentRowIndex = i
+                    shown = Format(rows(i)("DATE_O"), "dd.MM.yyyy") & " " & f.tbDATE_O.Text
+                End Sub)
+                Run(main, "mnuESKR_Journal_Click")
+                texts.AddRange(answers.Texts)
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathToESK4512U_KA_Secret = kept(0)
+            Common.gPathToESK4512U_ARJ = kept(1)
+            Common.gPathProtokol = kept(2)
+        End Try
+        Assert.DoesNotContain(texts, Function(t) t.Contains("Ошибка"))
+        Assert.Matches("^(\d\d\.\d\d\.\d{4}) \1$", shown)
+    End Sub
+
+End Class
