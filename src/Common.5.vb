@@ -379,6 +379,9 @@ Partial Module Common
             If pStateFrm = TPSt.Visible Or pStateFrm = TPSt.Active Then
                 ' This check comes first because the next line reads the cell at CurrentRowIndex.
                 If pFGridRowCount > 0 Then      'Защита от пустой таблицы
+                    ' Mono's DataGrid moves CurrentRowIndex through CurrentCell, which throws until the grid has its window (a
+                    ' grid on a tab page not shown yet, as the contract cards' payments); .NET moves the list's position without it.
+                    If Not pFGrid.IsHandleCreated Then pFGrid.Handle.ToString()
                     ' If the current row already holds pID, the selection is left as it is. CInt
                     ' fails on a DBNull or non-numeric cell, and that failure lands in the Catch
                     ' below.

@@ -298,6 +298,9 @@ Partial Public Class FrmDOGOVOR_Contract
 
             ' Styles are dropped before rebinding so the old style does not apply to the new
             ' table. The shared style is built on first load and then reused.
+            ' Mono's DataGrid keeps a cleared style as its current one and rebuilds that style's columns from the new table:
+            ' the shared style is taken out first (on .NET the Clear below does it).
+            If tsGridOPLATA IsNot Nothing AndAlso FGridOPLATA.TableStyles.Contains(tsGridOPLATA) Then FGridOPLATA.TableStyles.Remove(tsGridOPLATA)
             FGridOPLATA.TableStyles.Clear()
             FGridOPLATA.DataSource = DS_OPLATA
             FGridOPLATA.DataMember = "OPLATA"

@@ -103,6 +103,9 @@ Partial Public Class FrmDOGOVOR_Credit
             da = New SqlDataAdapter(sSql, gConString)
             da.SelectCommand.CommandTimeout = gCommandTimeout
             da.Fill(ds, "OPLATA")
+            ' Mono's DataGrid keeps a cleared style as its current one and rebuilds that style's columns from the new table:
+            ' the shared style is taken out first (on .NET the Clear below does it).
+            If tsGridOPLATA IsNot Nothing AndAlso FGridOPLATA.TableStyles.Contains(tsGridOPLATA) Then FGridOPLATA.TableStyles.Remove(tsGridOPLATA)
             FGridOPLATA.TableStyles.Clear()
             FGridOPLATA.DataSource = ds
             FGridOPLATA.DataMember = "OPLATA"
