@@ -125,12 +125,18 @@ Public Class SqlStore
             If name = "P788_QUERY_MAKE" OrElse name = "P788_ES_MAKE" Then Return DtMessage(name, args)
             If Text.RegularExpressions.Regex.IsMatch(name, "^F664_4_R\d_EXPORT") AndAlso procs.ContainsKey(name) AndAlso procs(name).Table = "" Then Return FiguresNotKept(procs(name))
             If name = "VBK_LIST_TO_CB_S102" Then Return ClosedUksToSend(args)
+            If name = "VIOLATIONS_CHECK_RESIDENTS_TYPE" Then Return ClientsWithoutTypeOrResidence(args)
+            If name = "F664_4_PERIOD_CALC_R1" Then Return PeriodSectionI(args, False)
+            If name = "F664_4_CALC_R1" Then FixedReport(args) : PeriodSectionI(args, True)
             ' A VBK logged as sent to the Bank of Russia is stamped with the time it was logged.
             If name = "SEND_LOG_VBK_4212U_INSERT" AndAlso Not args.Any(Function(a) a.Name.Equals("D_SEND", StringComparison.OrdinalIgnoreCase)) Then args.Add(New SqlArg With {.Name = "D_SEND", .Value = Now})
             Dim formed = FormedReport(name, args)
             If formed IsNot Nothing Then Return formed
             Dim totals = ListTotals(name, args)
             If totals IsNot Nothing Then Return totals
+            Dim details = F665Details(name, args)
+            If details IsNot Nothing Then Return details
+            If name = "CRP_LIST_CONFIRM_PLUS" OrElse name = "CRP_LIST_CONFIRM_MINUS" Then Return DocumentsBySide(name, args)
             If name = "VK_INFORMER_UPDATE" OrElse name = "VK_INFORMER_GET_UPDATE_RESULTS" Then Return InformerAnalysis(name, args)
             If name = "TUNER_PATH_SAVE" OrElse name = "TUNER_PATH_SAVE_ALL_BANKS" OrElse name = "TUNER_PATH_SELECT_BY_NAME" Then Return TunerPath(name, args)
             If name = "GRAFIC_FILES_LIST_CHANGE_TYPE_SAVE" OrElse name = "GRAFIC_FILES_CHANGE_TYPE_SAVE" Then Return ChangeTypeSave(name, args)
@@ -164,6 +170,7 @@ Public Class SqlStore
             If (name = "VID_KONTR_SELECT" OrElse name = "PS_SELECT") AndAlso passed.ContainsKey("TYPE") AndAlso Normal(passed("TYPE")) = "0" Then passed.Remove("TYPE")
             Dim narrow = NarrowedBy(name, info, passed)
             narrow = Unauthorised(narrow, passed)
+            narrow = Filtered(name, narrow, passed)
             ' UK_PERIODIC_GROUPS_DELETE: a UK's editors send its earlier registration records again in full, so all but its
             ' current (last) one are cleared first; so are a credit UK's tranches, repayments and loans.
             If name = "UK_PERIODIC_GROUPS_DELETE" AndAlso passed.ContainsKey("PS_ID") Then
@@ -1231,9 +1238,14 @@ Public Class SqlStore
     ''' @TYPE_35 is the list's @TYPE, @N_PS the UK of that number). A column *_VALP sums SUMP of the rows paid in the
     ''' currency, any other SUMK of those whose contract is in it; NACH_ the credits (directions 1, 7, 8, as the payment
     ''' card pairs them), SPIS_ the debits (2, 9, 0), RAZN_ credits less debits, SUMMA_ all, KOL_ counts the rows.
-    ''' OTCHET_SPR_CONFIRM_ITOGI's @PR_NOT_CALC '*' leaves out the PD marked not to be calculated. No rows, no currency.</summary>
+    ''' OTCHET_SPR_CONFIRM_ITOGI's @PR_NOT_CALC '*' leaves out the PD marked not to be calculated. No rows, no currency.
+    ''' The UK reports' totals CRP_&lt;list&gt;_ITOG sum so the rows of CRP_&lt;list&gt; (a UK's payments, its PD), _ITOG_0105 and
+    ''' _ITOG_1014 those of PD codes 01 to 05 and 10 to 14.</summary>
     Private Function ListTotals(name As String, args As List(Of SqlArg)) As CallResult
         Dim list = If(name = "ITOGI_OPLATA", "OPLATA_SELECT_FOR_OTCHET", If(name = "OTCHET_SPR_CONFIRM_ITOGI", "SPR_CONFIRM_SELECT_PD_OTCHET", If(name = "OTCHET_PS_ITOGI", "OTCHET_PS", Nothing)))
+        ' A UK report's totals CRP_<list>_ITOG[_<from><to>]: of the rows of CRP_<list>, those of PD codes from..to (the 01-05, 10-14 of the VBK's section III).
+        Dim codes = Text.RegularExpressions.Regex.Match(name, "^(CRP_\w+?)_ITOG(?:_(\d\d)(\d\d))?$")
+        If list Is Nothing AndAlso codes.Success Then list = codes.Groups(1).Value
         If list Is Nothing OrElse Not procs.ContainsKey(name) Then Return Nothing
         Dim notCalc = args.FirstOrDefault(Function(a) a.Name.Equals("PR_NOT_CALC", StringComparison.OrdinalIgnoreCase))
         Dim listArgs As New List(Of SqlArg)
@@ -1250,7 +1262,10 @@ Public Class SqlStore
         Dim listed = [Call](list, listArgs).Sets(0)
         Dim at = Function(r As Object(), c As String) If(listed.Columns.IndexOf(c) >= 0, r(listed.Columns.IndexOf(c)), DBNull.Value)
         Dim valk = Function(r As Object()) If(TypeOf at(r, "VALK") Is DBNull, at(r, "KVALK"), at(r, "VALK"))
-        Dim rows = listed.Rows.Where(Function(r) notCalc Is Nothing OrElse TypeOf notCalc.Value Is DBNull OrElse Normal(at(r, "PR_NOT_CALC")) <> Normal(notCalc.Value)).ToList()
+        Dim rows = listed.Rows.Where(Function(r) notCalc Is Nothing OrElse TypeOf notCalc.Value Is DBNull OrElse Normal(at(r, "PR_NOT_CALC")) <> Normal(notCalc.Value)).
+                           Where(Function(r) Not codes.Groups(2).Success OrElse (TdsType.ToText(at(r, "KODD")).Trim().Length >= 2 AndAlso
+                                 String.CompareOrdinal(TdsType.ToText(at(r, "KODD")).Trim().Substring(0, 2), codes.Groups(2).Value) >= 0 AndAlso
+                                 String.CompareOrdinal(TdsType.ToText(at(r, "KODD")).Trim().Substring(0, 2), codes.Groups(3).Value) <= 0)).ToList()
         Dim currencies = rows.SelectMany(Function(r) {at(r, "VALP"), valk(r)}).Select(Function(v) If(TypeOf v Is DBNull, "", TdsType.ToText(v).Trim())).
                              Where(Function(v) v <> "").Distinct().OrderBy(Function(v) v, StringComparer.Ordinal).ToList()
         Dim credit As Func(Of Object(), Boolean) = Function(r) {"1", "7", "8"}.Contains(Normal(at(r, "DIRECTION")))
@@ -1279,7 +1294,86 @@ Public Class SqlStore
         Return res
     End Function
 
-    ''' <summary>A report's figures the database computes and keeps (the monthly sections of 0409664, F664_4_R*_EXPORT*) are
+    ''' <summary>CRP_LIST_CONFIRM_PLUS / _MINUS, the UK report's PD lists: the UK's PD (as CRP_VBK_CONFIRM lists them) whose sign of
+    ''' delivery PRIZ_POST is, as the PD card names it, the non-resident's performance (3, 4: the resident's obligations grow) /
+    ''' the resident's (1, 2: the non-resident's grow).</summary>
+    Private Function DocumentsBySide(name As String, args As List(Of SqlArg)) As CallResult
+        Dim res = [Call]("CRP_VBK_CONFIRM", args)
+        Dim sign = res.Sets(0).Columns.IndexOf("PRIZ_POST")
+        res.Sets(0).Rows.RemoveAll(Function(r) sign < 0 OrElse Not If(name.EndsWith("_PLUS"), {"3", "4"}, {"1", "2"}).Contains(Normal(r(sign))))
+        Return res
+    End Function
+
+    ''' <summary>The calculation details of 0409665 (11.2), drawn from the rows kept. F665_DETAILS_LIST_PS: the bank's UK of the
+    ''' month @YEAR/@MONTH (registered, D_PS, by its end and not deregistered, D_CLOSE, before its start), by number.
+    ''' F665_3_S&lt;graph&gt;_ALL: the rows a graph of the form is drawn from, for the bank, the user's network number and the
+    ''' period @D_BEG-@D_END: a graph of section 1 the UK of contracts of the period, of section 2 those of credit agreements
+    ''' (the kind digit of N_PS; the graph list's types 1 and 5/6 split them so), of the UK @N_PS and contract currency @VAL
+    ''' when given; 3100 the payments under those UK made in the period (of @KODOP, @DIRECTION, currency @VAL paid or of the
+    ''' contract), 3200 their PD dated in the period (of @KODD, @VAL). The graph's own figure (column S&lt;graph&gt;) is the
+    ''' database's calculation, not kept here: NULL. Section 4 (no UK, no currency asked) names no rows in src: none.</summary>
+    Private Function F665Details(name As String, args As List(Of SqlArg)) As CallResult
+        Dim graph = Text.RegularExpressions.Regex.Match(name, "^F665_3_S(\d{4})_ALL$")
+        If name <> "F665_DETAILS_LIST_PS" AndAlso Not graph.Success Then Return Nothing
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#") AndAlso Not a.IsOutput).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim given = Function(k As String) passed.ContainsKey(k) AndAlso Not TypeOf passed(k) Is DBNull AndAlso TdsType.ToText(passed(k)).Trim() <> ""
+        Dim first = Date.MinValue, last = Date.MaxValue
+        If Not graph.Success Then
+            first = New Date(CInt(TdsType.ToText(passed("YEAR"))), CInt(TdsType.ToText(passed("MONTH"))), 1) : last = first.AddMonths(1).AddDays(-1)
+        Else
+            If given("D_BEG") Then first = TdsType.ToDate(passed("D_BEG")).Date
+            If given("D_END") Then last = TdsType.ToDate(passed("D_END")).Date
+        End If
+        Dim within = Function(v As Object) TypeOf v Is Date AndAlso CDate(v).Date >= first AndAlso CDate(v).Date <= last
+        Dim ofUser As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+        For Each k In {"BANK_ID", "NSET", "N_PS"}
+            If passed.ContainsKey(k) Then ofUser(k) = passed(k)
+        Next
+        Dim uk As Table = Nothing
+        If Not tables.TryGetValue("PS", uk) Then uk = New Table()
+        Dim kind = Function(r As Dictionary(Of String, Object)) Mid(TdsType.ToText(Cell(r, "N_PS")), 20, 1)
+        Dim section = If(graph.Success, graph.Groups(1).Value.Substring(0, 1), "")
+        Dim uks = uk.Rows.Where(Function(r) Matches(r, ofUser, uk) AndAlso TypeOf Cell(r, "D_PS") Is Date AndAlso CDate(Cell(r, "D_PS")).Date <= last AndAlso
+                                            (Not TypeOf Cell(r, "D_CLOSE") Is Date OrElse CDate(Cell(r, "D_CLOSE")).Date >= first) AndAlso
+                                            (section <> "1" OrElse (kind(r) <> "" AndAlso "12349".Contains(kind(r)))) AndAlso
+                                            (section <> "2" OrElse (kind(r) <> "" AndAlso "56".Contains(kind(r)))) AndAlso
+                                            (section = "3" OrElse Not given("VAL") OrElse Normal(Value(r, "KVALK")) = Normal(passed("VAL")))).
+                                OrderBy(Function(r) TdsType.ToText(Cell(r, "N_PS")), StringComparer.Ordinal).ToList()
+        Dim rs As New ResultSet()
+        Dim rows As IEnumerable(Of Dictionary(Of String, Object)) = uks
+        Select Case If(graph.Success, graph.Groups(1).Value, "")
+            Case ""
+                rs.Columns.AddRange({"N_PS", "RESIDENT_ID", "PS_ID"})
+            Case "3100", "3200"
+                Dim payments = graph.Groups(1).Value = "3100"
+                Dim t As Table = Nothing
+                If Not tables.TryGetValue(If(payments, "OPLATA", "SPR_CONFIRM"), t) Then t = New Table()
+                Dim asked As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+                For Each k In If(payments, {"KODOP", "DIRECTION"}, {"KODD"})
+                    If passed.ContainsKey(k) Then asked(k) = passed(k)
+                Next
+                Dim ids = uks.Select(Function(r) Normal(Cell(r, "PS_ID"))).ToList()
+                rows = t.Rows.Where(Function(r) ids.Contains(Normal(Cell(r, "PS_ID"))) AndAlso (payments OrElse Not TypeOf Cell(r, "PD_ID") Is DBNull) AndAlso
+                                                within(Cell(r, If(payments, "D_REFER", "D_DOC"))) AndAlso Matches(r, asked, t) AndAlso
+                                                (Not given("VAL") OrElse {"VALP", "VALK"}.Any(Function(c) Normal(Cell(r, c)) = Normal(passed("VAL"))))).ToList()
+                rs.Columns.AddRange(If(payments, {"N_PS", "NAMER", "D_REFER", "DIRECTION", "KODOP", "VALP", "SUMP", "VALK", "SUMK"},
+                                                 {"N_PS", "NAMER", "N_GTD", "D_DOC", "KODD", "VALP", "SUMP", "VALK", "SUMK"}))
+            Case Else
+                If section <> "1" AndAlso section <> "2" Then rows = {}
+                rs.Columns.AddRange({"N_PS", "NAMER", "D_PS", "D_CLOSE", "KVALK", "SUMK", "S" & graph.Groups(1).Value})
+        End Select
+        For Each r In rows
+            rs.Rows.Add(rs.Columns.Select(Function(c) If(c = "NAMER", Lookup("RESIDENTS", "RESIDENT_ID", Cell(r, "RESIDENT_ID"), "NAMER"),
+                                                      If(c = "N_PS" AndAlso section = "3", Lookup("PS", "PS_ID", Cell(r, "PS_ID"), "N_PS"),
+                                                      If(c = "S" & graph.Groups(1).Value, DBNull.Value, Value(r, c))))).ToArray())
+        Next
+        Dim res As New CallResult()
+        res.Sets.Add(rs)
+        Return res
+    End Function
+
+    ''' <summary>A report's figures the database computes and keeps (the monthly sections II-VI of 0409664, F664_4_R*_EXPORT*
+    ''' without a table; section I: PeriodSectionI) are
     ''' not kept here: each list of the answer has no rows, each set of totals (every column a sum: TOTAL_*, REST_*, SUM_*)
     ''' one row of zeros, the sums of no rows.</summary>
     Private Shared Function FiguresNotKept(info As ProcInfo) As CallResult
@@ -1630,6 +1724,84 @@ Public Class SqlStore
     Private Shared Function Unauthorised(narrow As Func(Of Dictionary(Of String, Object), Boolean), passed As Dictionary(Of String, Object)) As Func(Of Dictionary(Of String, Object), Boolean)
         If Not passed.ContainsKey("FLAG_NO_AUTHORISE") OrElse Normal(passed("FLAG_NO_AUTHORISE")) <> "1" Then Return narrow
         Return Function(r) narrow(r) AndAlso TypeOf Cell(r, "D_AUTHORISE") Is DBNull
+    End Function
+
+    ''' <summary>The other filters the register lists and their filter windows pass that are no columns of the rows (issue 16,
+    ''' 1.25), applied to the stored rows and taken out of passed: @BLOCK_STATUS 1 the blocked authorised persons (BLOCK set),
+    ''' 0 the others; @FLAG_DOGOVOR, @FLAG_UK, @FLAG_SPD, @FLAG_KOR 1 the rows with a contract, a UK (a contract: a UK
+    ''' registered on it), a certificate, a correction, 0 those without; @FLAG_OTHER_DOCUMENT the payments identified on
+    ''' another document (N_KONTR, D_KONTR); @FLAG_DIRECTION 1 the credits (directions 1, 7, 8), -1 the debits (2, 9, 0);
+    ''' @FLAG_STATUS 1 the UK on register (no D_CLOSE), 0 those taken off; UK_SELECT_181 @TYPE 1 contracts, 2 credit
+    ''' agreements; the advanced payment filter's X_BEG..X_END ranges, X_LIST lists "A#B" (currencies by their first three
+    ''' characters), @FLAG_PRIZ_OUT 1 set, 2 not set, @TYPE_SCHET_ID the account's type, @NAMEP a part of the counterparty's
+    ''' name; PS_SELECT_FOR_PEREOF (16.2) leaves out the UK that already hold a change (UK_MOD) of @D_PS_MOD on the basis
+    ''' @PRIZ_PEREOF (the change about to be made, no columns of the UK), or of any basis from @FILTR_D_BEG to @FILTR_D_END.</summary>
+    Private Function Filtered(name As String, narrow As Func(Of Dictionary(Of String, Object), Boolean), passed As Dictionary(Of String, Object)) As Func(Of Dictionary(Of String, Object), Boolean)
+        If Not name.Contains("SELECT") Then Return narrow
+        Dim rules As New List(Of Func(Of Dictionary(Of String, Object), Boolean))
+        Dim take = Function(k As String) As String
+                       Dim v As Object = Nothing
+                       If Not passed.TryGetValue(k, v) Then Return Nothing
+                       passed.Remove(k)
+                       Return If(TypeOf v Is DBNull OrElse TdsType.ToText(v).Trim() = "", Nothing, Normal(v))
+                   End Function
+        Dim mods As Table = Nothing
+        If name = "PS_SELECT_FOR_PEREOF" Then
+            Dim changed = take("D_PS_MOD"), basis = take("PRIZ_PEREOF"), since = take("FILTR_D_BEG"), till = take("FILTR_D_END")
+            Dim day = Function(v As Object) TdsType.ToDate(v).Date
+            Dim done = New HashSet(Of String)(If(tables.TryGetValue("UK_MOD", mods), mods.Rows, New List(Of Dictionary(Of String, Object))).
+                Where(Function(m) Not TypeOf Cell(m, "D_PS_MOD") Is DBNull AndAlso
+                          ((changed IsNot Nothing AndAlso day(Cell(m, "D_PS_MOD")) = day(changed) AndAlso Normal(Cell(m, "PRIZ_PEREOF")) = If(basis, ChrW(0))) OrElse
+                           (since IsNot Nothing AndAlso day(Cell(m, "D_PS_MOD")) >= day(since) AndAlso (till Is Nothing OrElse day(Cell(m, "D_PS_MOD")) <= day(till))))).
+                Select(Function(m) Normal(Cell(m, "PS_ID"))))
+            rules.Add(Function(r) Not done.Contains(Normal(Cell(r, "PS_ID"))))
+        End If
+        Dim has = Function(r As Dictionary(Of String, Object), c As String) Not TypeOf Cell(r, c) Is DBNull AndAlso TdsType.ToText(Cell(r, c)).Trim() <> "" AndAlso Normal(Cell(r, c)) <> "0"
+        For Each f In {"BLOCK_STATUS:BLOCK", "FLAG_DOGOVOR:DOG_ID", "FLAG_UK:PS_ID", "FLAG_SPD:SPR_ID", "FLAG_KOR:KOR", "FLAG_STATUS:D_CLOSE"}
+            Dim column = f.Split(":"c)(1), v = take(f.Split(":"c)(0))
+            If v Is Nothing Then Continue For
+            ' A currency operation names its contract by number and date (N_DOG, D_DOG), not by DOG_ID.
+            If column = "DOG_ID" AndAlso name = "SPR_VAL_OPR_SELECT_VO" Then column = "N_DOG"
+            Dim wanted = (v <> "0") Xor column = "D_CLOSE"
+            Dim ps As Table = Nothing
+            If column = "PS_ID" AndAlso name.StartsWith("DOGOVOR") AndAlso tables.TryGetValue("PS", ps) Then
+                Dim registered = New HashSet(Of String)(ps.Rows.Where(Function(x) has(x, "DOG_ID")).Select(Function(x) Normal(Cell(x, "DOG_ID"))))
+                rules.Add(Function(r) registered.Contains(Normal(Cell(r, "DOG_ID"))) = wanted)
+            Else
+                rules.Add(Function(r) has(r, column) = wanted)
+            End If
+        Next
+        Dim other = take("FLAG_OTHER_DOCUMENT"), direction = take("FLAG_DIRECTION")
+        If other IsNot Nothing Then rules.Add(Function(r) (has(r, "N_KONTR") OrElse has(r, "D_KONTR")) = (other <> "0"))
+        If direction IsNot Nothing Then rules.Add(Function(r) If(direction = "1", {"1", "7", "8"}, {"2", "9", "0"}).Contains(Normal(Cell(r, "DIRECTION"))))
+        If name = "UK_SELECT_181" Then
+            Dim kind = take("TYPE")
+            If kind IsNot Nothing AndAlso kind <> "0" Then rules.Add(Function(r) Normal(Value(r, "IS_CONTRACT")) = If(kind = "2", "0", "1"))
+        End If
+        If name.StartsWith("OPLATA_SELECT") Then
+            For Each k In passed.Keys.Where(Function(x) x.EndsWith("_BEG") OrElse x.EndsWith("_END") OrElse x.EndsWith("_LIST")).ToList()
+                Dim bound = passed(k), column = k.Substring(0, k.LastIndexOf("_"c))
+                passed.Remove(k)
+                If TypeOf bound Is DBNull OrElse TdsType.ToText(bound).Trim() = "" Then Continue For
+                If k.EndsWith("_LIST") Then
+                    Dim items = TdsType.ToText(bound).Split("#"c).Select(Function(x) Normal(x)).ToList()
+                    rules.Add(Function(r) items.Contains(Normal(Cell(r, column))) OrElse (column.StartsWith("VAL") AndAlso items.Contains(Normal(Left(TdsType.ToText(Cell(r, column)).Trim(), 3)))))
+                Else
+                    Dim upper = k.EndsWith("_END")
+                    rules.Add(Function(r)
+                                  Dim v = Cell(r, column)
+                                  If TypeOf v Is DBNull Then Return False
+                                  Dim c = If(TypeOf bound Is Date OrElse TypeOf v Is Date, TdsType.ToDate(v).Date.CompareTo(TdsType.ToDate(bound).Date), Amount(v).CompareTo(Amount(bound)))
+                                  Return If(upper, c <= 0, c >= 0)
+                              End Function)
+                End If
+            Next
+            Dim out = take("FLAG_PRIZ_OUT"), account = take("TYPE_SCHET_ID"), partner = take("NAMEP")
+            If out IsNot Nothing Then rules.Add(Function(r) has(r, "PRIZ_OUT") = (out = "1"))
+            If account IsNot Nothing Then rules.Add(Function(r) Normal(Lookup("SCHET", "SCHET_ID", Cell(r, "SCHET_ID"), "TYPE_SCHET_ID")) = account)
+            If partner IsNot Nothing Then rules.Add(Function(r) TdsType.ToText(Value(r, "NAMEP")).ToUpperInvariant().Contains(partner))
+        End If
+        Return Function(r) narrow(r) AndAlso rules.All(Function(x) x(r))
     End Function
 
     ''' <summary>Whether a kind of contract is a credit agreement's (its VID_KONTR row of TYPE 2).</summary>
@@ -2181,6 +2353,121 @@ Public Class SqlStore
         If i < 0 Then Return
         Dim seen As New HashSet(Of String)
         rs.Rows.RemoveAll(Function(r) TypeOf r(i) Is DBNull OrElse Not seen.Add(Normal(r(i))))
+    End Sub
+
+    ''' <summary>VIOLATIONS_CHECK_RESIDENTS_TYPE (the 173-FZ warning's check, FrmWARN_173_19_1): the bank's clients
+    ''' (@BANK_ID; a NULL bank is the one bank's) of the user's net number (@NSET; 000 or none sees all) whose type of
+    ''' client (TYPE, named in TYPES_RESIDENTS) or residence (PR_REZ R/N) is not filled; none when all are.</summary>
+    Private Function ClientsWithoutTypeOrResidence(args As List(Of SqlArg)) As CallResult
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim clients As Table = Nothing
+        If Not tables.TryGetValue("RESIDENTS", clients) Then clients = New Table()
+        Dim bank = If(passed.ContainsKey("BANK_ID"), Normal(passed("BANK_ID")), ChrW(0))
+        Dim nset = If(passed.ContainsKey("NSET"), TdsType.ToText(passed("NSET")).Trim(), "")
+        Dim rs As New ResultSet()
+        rs.Columns.AddRange(procs("VIOLATIONS_CHECK_RESIDENTS_TYPE").Sets(0))
+        For Each r In clients.Rows.Where(Function(x) (TypeOf Cell(x, "BANK_ID") Is DBNull OrElse Normal(Cell(x, "BANK_ID")) = bank) AndAlso
+                                             (nset = "" OrElse nset = "000" OrElse TypeOf Cell(x, "NSET") Is DBNull OrElse Normal(Cell(x, "NSET")) = Normal(nset)) AndAlso
+                                             (TypeOf Joined("NAME_TYPE", x) Is DBNull OrElse Not {"R", "N"}.Contains(Normal(Cell(x, "PR_REZ")))))
+            rs.Rows.Add(rs.Columns.Select(Function(c) Value(r, c)).ToArray())
+        Next
+        Dim res As New CallResult()
+        res.Sets.Add(rs)
+        Return res
+    End Function
+
+    ''' <summary>F664_4_PERIOD_CALC_R1, section I of 0409664 for a period (@BANK_ID, @D_BEG, @D_END; Frm664): the bank's
+    ''' payments (OPLATA; a NULL bank is the one bank's) with an operation code dated (D_REFER) in the period, per currency
+    ''' of payment (VALP) and every currency of the period's opening balances (F664_PERIOD_TUNER): credited (directions
+    ''' 1, 7, 8, as ListTotals pairs them) TOTAL_SUM_IN, debited (2, 9, 0) TOTAL_SUM_OUT, the balance REST_BEGIN (0 without
+    ''' one) and REST_END = REST_BEGIN + in - out, kept in F664_4_PERIOD_R1 (and the balance row corrected or added, as the
+    ''' form's return codes 30/40 tell), per operation code SUM_IN/SUM_OUT in F664_4_PERIOD_R1_KODOP; the period's earlier
+    ''' results of the bank go first. Its exports (F664_4_PERIOD_R1_EXPORT*) read those tables. F664_4_CALC_R1 (monthly):
+    ''' the same for the month (@YEAR, @MONTH) or its decade (@N_DEC 1-3: days 1-10, 11-20, 21 on), with the month's
+    ''' opening balances of no type of account (F664_TUNER, TYPE_SCHET empty; not written back), kept in F664_4_R1 and
+    ''' F664_4_R1_KODOP, read by F664_4_R1_EXPORT*.</summary>
+    Private Function PeriodSectionI(args As List(Of SqlArg), monthly As Boolean) As CallResult
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim bank = Normal(passed("BANK_ID"))
+        Dim first, last As Date
+        If monthly Then
+            Dim decade = If(passed.ContainsKey("N_DEC") AndAlso Not TypeOf passed("N_DEC") Is DBNull AndAlso TdsType.ToText(passed("N_DEC")).Trim() <> "", CInt(Amount(passed("N_DEC"))), 0)
+            first = New Date(CInt(Amount(passed("YEAR"))), CInt(Amount(passed("MONTH"))), 1)
+            last = first.AddMonths(1).AddDays(-1)
+            If decade > 0 Then first = first.AddDays(10 * (decade - 1)) : If decade < 3 Then last = first.AddDays(9)
+        Else
+            first = TdsType.ToDate(passed("D_BEG")).Date : last = TdsType.ToDate(passed("D_END")).Date
+        End If
+        Dim kept = If(monthly, "F664_4_R1", "F664_4_PERIOD_R1"), tuner = If(monthly, "F664_TUNER", "F664_PERIOD_TUNER")
+        Dim ofBank = Function(r As Dictionary(Of String, Object)) TypeOf Cell(r, "BANK_ID") Is DBNull OrElse Normal(Cell(r, "BANK_ID")) = bank
+        Dim dated = Function(r As Dictionary(Of String, Object), c As String) TypeOf Cell(r, c) Is Date OrElse TypeOf Cell(r, c) Is String AndAlso TdsType.ToText(Cell(r, c)).Trim() <> ""
+        Dim payments As Table = Nothing, balances As Table = Nothing, results As Table = Nothing, codes As Table = Nothing
+        If Not tables.TryGetValue("OPLATA", payments) Then payments = New Table()
+        If Not tables.TryGetValue(tuner, balances) Then balances = New Table()
+        If Not tables.TryGetValue(kept, results) Then results = New Table()
+        If Not tables.TryGetValue(kept & "_KODOP", codes) Then codes = New Table()
+        Dim paid = payments.Rows.Where(Function(r) ofBank(r) AndAlso dated(r, "D_REFER") AndAlso TdsType.ToDate(Cell(r, "D_REFER")).Date >= first AndAlso
+                                           TdsType.ToDate(Cell(r, "D_REFER")).Date <= last AndAlso TdsType.ToText(Cell(r, "KODOP")).Trim() <> "" AndAlso
+                                           TdsType.ToText(Cell(r, "VALP")).Trim() <> "").ToList()
+        Dim ofMonth = Function(r As Dictionary(Of String, Object)) Normal(Cell(r, "YEAR")) = Normal(passed("YEAR")) AndAlso Normal(Cell(r, "MONTH")) = Normal(passed("MONTH"))
+        Dim own = balances.Rows.Where(Function(r) ofBank(r) AndAlso If(monthly, ofMonth(r) AndAlso TdsType.ToText(Cell(r, "TYPE_SCHET")).Trim() = "",
+                                          dated(r, "D_BEG") AndAlso TdsType.ToDate(Cell(r, "D_BEG")).Date = first AndAlso dated(r, "D_END") AndAlso TdsType.ToDate(Cell(r, "D_END")).Date = last)).ToList()
+        Dim currencies = own.Select(Function(r) TdsType.ToText(Cell(r, "KVAL")).Trim()).Concat(paid.Select(Function(r) TdsType.ToText(Cell(r, "VALP")).Trim())).
+                             Where(Function(v) v <> "").Distinct().OrderBy(Function(v) v, StringComparer.Ordinal).ToList()
+        Dim period = Function(r As Dictionary(Of String, Object)) ofBank(r) AndAlso If(monthly, ofMonth(r), dated(r, "D_BEG") AndAlso TdsType.ToDate(Cell(r, "D_BEG")).Date = first)
+        ' The keys of a result row: the period's dates, or the month and decade.
+        Dim keyed = Function(values As Dictionary(Of String, Object))
+                        If monthly Then
+                            values("YEAR") = passed("YEAR") : values("MONTH") = passed("MONTH") : values("N_DEC") = If(passed.ContainsKey("N_DEC"), passed("N_DEC"), DBNull.Value)
+                        Else
+                            values("D_BEG") = first : values("D_END") = last
+                        End If
+                        Return values
+                    End Function
+        results.Rows.RemoveAll(Function(r) period(r))
+        codes.Rows.RemoveAll(Function(r) period(r))
+        Dim sums = Function(rows As IEnumerable(Of Dictionary(Of String, Object)), directions As String()) rows.Where(Function(r) directions.Contains(Normal(Cell(r, "DIRECTION")))).Sum(Function(r) Amount(Cell(r, "SUMP")))
+        Dim credit = {"1", "7", "8"}, debit = {"2", "9", "0"}
+        For Each kval In currencies
+            Dim ofCurrency = paid.Where(Function(r) TdsType.ToText(Cell(r, "VALP")).Trim() = kval).ToList()
+            Dim balance = own.FirstOrDefault(Function(r) TdsType.ToText(Cell(r, "KVAL")).Trim() = kval)
+            Dim restBegin = If(balance Is Nothing, 0D, Amount(Cell(balance, "REST_BEGIN")))
+            Dim restEnd = restBegin + sums(ofCurrency, credit) - sums(ofCurrency, debit)
+            If monthly Then
+            ElseIf balance Is Nothing Then
+                AddRow("F664_PERIOD_TUNER", balances, New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {
+                    {"BANK_ID", passed("BANK_ID")}, {"D_BEG", first}, {"D_END", last}, {"KVAL", kval}, {"REST_BEGIN", 0D}, {"REST_END", restEnd}})
+            Else
+                balance("REST_END") = restEnd : AddColumn(balances, "REST_END")
+            End If
+            AddRow(kept, results, keyed(New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {
+                {"BANK_ID", passed("BANK_ID")}, {"KVAL", kval}, {"NAMEV", Lookup("VALW", "KOD", kval, "NAMEV")},
+                {"REST_BEGIN", restBegin}, {"REST_END", restEnd}, {"TOTAL_SUM_OUT", sums(ofCurrency, debit)}, {"TOTAL_SUM_IN", sums(ofCurrency, credit)}}))
+            For Each code In ofCurrency.GroupBy(Function(r) TdsType.ToText(Cell(r, "KODOP")).Trim()).OrderBy(Function(g) g.Key, StringComparer.Ordinal)
+                AddRow(kept & "_KODOP", codes, keyed(New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {
+                    {"BANK_ID", passed("BANK_ID")}, {"KVAL", kval}, {"KODOP", code.Key}, {"SUM_OUT", sums(code, debit)}, {"SUM_IN", sums(code, credit)}}))
+            Next
+        Next
+        tables(kept) = results : tables(kept & "_KODOP") = codes : tables(tuner) = balances
+        Save()
+        Dim res = StatusAnswer(0)
+        res.Outputs("RC") = 0
+        Return res
+    End Function
+
+    ''' <summary>F664_4_CALC_R1 with a @DATE_FIX (the 0409664 report of a month formed with «Зафиксировать состояние
+    ''' отчётности»: Frm664, Frm664_KLIKO) records the fix in the journal the comparison of earlier periods lists
+    ''' (F664_4_R1_FIX, Frm664CalcAmountPrevMonth): bank, year, month, the time, the user (UID, FIO his name, N_SET his
+    ''' net number), not deleted. The calculation then goes on as usual.</summary>
+    Private Sub FixedReport(args As List(Of SqlArg))
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        If Not passed.ContainsKey("DATE_FIX") OrElse TypeOf passed("DATE_FIX") Is DBNull OrElse TdsType.ToText(passed("DATE_FIX")).Trim() = "" Then Return
+        Dim journal As Table = Nothing
+        If Not tables.TryGetValue("F664_4_R1_FIX", journal) Then journal = New Table()
+        Dim uid = If(passed.ContainsKey("UID"), passed("UID"), DBNull.Value)
+        AddRow("F664_4_R1_FIX", journal, New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {
+            {"BANK_ID", passed("BANK_ID")}, {"UID", uid}, {"MARK", False}, {"DATE_FIX", TdsType.ToDate(passed("DATE_FIX"))}, {"YEAR", passed("YEAR")},
+            {"MONTH", passed("MONTH")}, {"N_SET", Lookup("USERS", "UID", uid, "NSET")}, {"FIO", Lookup("USERS", "UID", uid, "NAME")}, {"DEL_FLAG", False}})
     End Sub
 
 End Class
