@@ -133,6 +133,7 @@ Public Class SqlStore
             If totals IsNot Nothing Then Return totals
             Dim details = F665Details(name, args)
             If details IsNot Nothing Then Return details
+            If name = "OTCHET_OPLATA_2" Then Return PaymentsReport(args)
             If name = "CRP_LIST_CONFIRM_PLUS" OrElse name = "CRP_LIST_CONFIRM_MINUS" Then Return DocumentsBySide(name, args)
             If name = "VK_INFORMER_UPDATE" OrElse name = "VK_INFORMER_GET_UPDATE_RESULTS" Then Return InformerAnalysis(name, args)
             If name = "TUNER_PATH_SAVE" OrElse name = "TUNER_PATH_SAVE_ALL_BANKS" OrElse name = "TUNER_PATH_SELECT_BY_NAME" Then Return TunerPath(name, args)
@@ -1369,6 +1370,167 @@ Public Class SqlStore
         Return res
     End Function
 
+    ''' <summary>OTCHET_OPLATA_2 (11.20), the payments' additional list: the stored payments (OPLATA) narrowed by the WHERE
+    ''' fragments @S1..@S22 the form FrmOTСHET_OPLATA_2 builds (" And TABLE.COLUMN op literal", IS [NOT] NULL, And/Or in
+    ''' brackets, CHARINDEX, IN (SELECT T.C FROM T WHERE ...)), ordered by @S21 " ORDER BY TABLE.COLUMN [ASC|DESC], ...".
+    ''' A payment's TABLE.COLUMN is its own (OPLATA) or that of the row of TABLE by the table's key the payment holds
+    ''' (RESIDENTS, PS, SCHET, DOGOVOR, IN_PART_BANKS; NULL without one); the answer columns NAME=TABLE.COLUMN of its
+    ''' procedures.tsv line are joined so, then every column of the payments.</summary>
+    Private Function PaymentsReport(args As List(Of SqlArg)) As CallResult
+        Dim part = Function(n As String)
+                       Dim a = args.FirstOrDefault(Function(x) x.Name = n)
+                       Return If(a Is Nothing OrElse TypeOf a.Value Is DBNull, "", TdsType.ToText(a.Value))
+                   End Function
+        Dim tokens = WhereTokens("1 = 1" & String.Concat(Enumerable.Range(1, 22).Where(Function(n) n <> 21).Select(Function(n) part("S" & n))))
+        Dim pos = 0
+        Dim test = WhereOr(tokens, pos)
+        If pos < tokens.Count Then Throw New FormatException("Incorrect syntax near '" & tokens(pos) & "'.")
+        Dim payments As Table = Nothing
+        If Not tables.TryGetValue("OPLATA", payments) Then payments = New Table()
+        Dim columnsOf = Function(r As Dictionary(Of String, Object)) As Func(Of String, String, Object)
+                            Return Function(tb, c)
+                                       If tb.Equals("OPLATA", StringComparison.OrdinalIgnoreCase) Then Return Value(r, c)
+                                       Dim t As Table = Nothing, key As String = Nothing
+                                       If Not tables.TryGetValue(tb, t) OrElse Not keys.TryGetValue(tb, key) Then Return DBNull.Value
+                                       Dim parts = key.Split("+"c).Where(Function(k) Not TypeOf Value(r, k) Is DBNull).ToList()
+                                       Dim row = If(parts.Count = 0, Nothing, t.Rows.FirstOrDefault(Function(x) parts.All(Function(k) Normal(Cell(x, k)) = Normal(Value(r, k)))))
+                                       Return If(row Is Nothing, DBNull.Value, Value(row, c))
+                                   End Function
+                        End Function
+        Dim rows = payments.Rows.Where(Function(r) test(columnsOf(r))).ToList()
+        Dim order = part("S21").Trim()
+        If order.StartsWith("ORDER BY", StringComparison.OrdinalIgnoreCase) Then
+            Dim keysBy = order.Substring(8).Split(","c).Select(Function(k) k.Split({" "c}, StringSplitOptions.RemoveEmptyEntries)).ToList()
+            rows = rows.OrderBy(Function(r) r, Comparer(Of Dictionary(Of String, Object)).Create(
+                Function(a, b)
+                    For Each k In keysBy
+                        Dim tc = k(0).Split("."c)
+                        Dim va = columnsOf(a)(tc(0), tc(1)), vb = columnsOf(b)(tc(0), tc(1))
+                        Dim c = If(TypeOf va Is DBNull, If(TypeOf vb Is DBNull, 0, -1), If(TypeOf vb Is DBNull, 1, CompareValues(va, vb).Value))
+                        If c <> 0 Then Return If(k.Length > 1 AndAlso k(1).Equals("DESC", StringComparison.OrdinalIgnoreCase), -c, c)
+                    Next
+                    Return 0
+                End Function)).ToList()
+        End If
+        Dim info = procs("OTCHET_OPLATA_2")
+        Dim rs As New ResultSet()
+        rs.Columns.AddRange(info.Sets(0))
+        rs.Columns.AddRange(payments.Columns.Where(Function(c) Not rs.Columns.Contains(c, StringComparer.OrdinalIgnoreCase)))
+        For Each r In rows
+            rs.Rows.Add(rs.Columns.Select(Function(c) If(info.Aliases.ContainsKey(c), columnsOf(r)(info.Aliases(c).Split("."c)(0), info.Aliases(c).Split("."c)(1)), Value(r, c))).ToArray())
+        Next
+        Dim res As New CallResult()
+        res.Sets.Add(rs)
+        Return res
+    End Function
+
+    Private Shared Function WhereTokens(clause As String) As List(Of String)
+        Dim found = Text.RegularExpressions.Regex.Matches(clause, "N?'(?:[^']|'')*'|-?\d+(?:\.\d+)?|[A-Za-z_][\w.]*|<>|>=|<=|[=<>(),]|\S")
+        Dim tokens = found.Cast(Of Text.RegularExpressions.Match).Select(Function(m) m.Value).ToList()
+        Dim odd = tokens.FirstOrDefault(Function(t) t.Length = 1 AndAlso Not "=<>(),".Contains(t) AndAlso Not Char.IsLetterOrDigit(t(0)))
+        If odd IsNot Nothing Then Throw New FormatException("Incorrect syntax near '" & odd & "'.")
+        Return tokens
+    End Function
+
+    Private Shared Sub WhereExpect(t As List(Of String), ByRef i As Integer, word As String)
+        If i >= t.Count OrElse Not t(i).Equals(word, StringComparison.OrdinalIgnoreCase) Then Throw New FormatException("Incorrect syntax near '" & If(i < t.Count, t(i), "") & "': '" & word & "' expected.")
+        i += 1
+    End Sub
+
+    ''' <summary>A condition of a WHERE clause: Or of And of comparisons; a row's TABLE.COLUMN is what the function passed answers.</summary>
+    Private Function WhereOr(t As List(Of String), ByRef i As Integer, Optional isAnd As Boolean = False) As Func(Of Func(Of String, String, Object), Boolean)
+        Dim terms As New List(Of Func(Of Func(Of String, String, Object), Boolean)) From {If(isAnd, WhereFactor(t, i), WhereOr(t, i, True))}
+        While i < t.Count AndAlso t(i).Equals(If(isAnd, "AND", "OR"), StringComparison.OrdinalIgnoreCase)
+            i += 1
+            terms.Add(If(isAnd, WhereFactor(t, i), WhereOr(t, i, True)))
+        End While
+        If isAnd Then Return Function(col) terms.All(Function(x) x(col))
+        Return Function(col) terms.Any(Function(x) x(col))
+    End Function
+
+    Private Function WhereFactor(t As List(Of String), ByRef i As Integer) As Func(Of Func(Of String, String, Object), Boolean)
+        If i < t.Count AndAlso t(i) = "(" Then
+            i += 1
+            Dim inner = WhereOr(t, i)
+            WhereExpect(t, i, ")")
+            Return inner
+        End If
+        Dim left = WhereOperand(t, i)
+        Dim op = If(i < t.Count, t(i).ToUpperInvariant(), "")
+        i += 1
+        If op = "IS" Then
+            Dim negated = i < t.Count AndAlso t(i).Equals("NOT", StringComparison.OrdinalIgnoreCase)
+            If negated Then i += 1
+            WhereExpect(t, i, "NULL")
+            Return Function(col) (TypeOf left(col) Is DBNull) <> negated
+        End If
+        If op = "IN" Then
+            WhereExpect(t, i, "(") : WhereExpect(t, i, "SELECT")
+            Dim selected = t(i).Split("."c) : i += 1
+            WhereExpect(t, i, "FROM")
+            Dim fromTable = t(i) : i += 1
+            If t(i) = "(" Then WhereExpect(t, i, "(") : WhereExpect(t, i, "NOLOCK") : WhereExpect(t, i, ")")
+            Dim condition As Func(Of Func(Of String, String, Object), Boolean) = Function(col) True
+            If t(i).Equals("WHERE", StringComparison.OrdinalIgnoreCase) Then i += 1 : condition = WhereOr(t, i)
+            WhereExpect(t, i, ")")
+            Return Function(col)
+                       Dim v = left(col), source As Table = Nothing
+                       If TypeOf v Is DBNull OrElse Not tables.TryGetValue(fromTable, source) Then Return False
+                       Return source.Rows.Any(Function(s)
+                                                  Dim scoped As Func(Of String, String, Object) = Function(tb, c) If(tb.Equals(fromTable, StringComparison.OrdinalIgnoreCase), Cell(s, c), col(tb, c))
+                                                  Return condition(scoped) AndAlso CompareValues(v, scoped(selected(0), selected(selected.Length - 1))) = 0
+                                              End Function)
+                   End Function
+        End If
+        If Not {"=", "<>", ">=", "<=", ">", "<"}.Contains(op) Then Throw New FormatException("Incorrect syntax near '" & op & "'.")
+        Dim right = WhereOperand(t, i)
+        Return Function(col)
+                   Dim c = CompareValues(left(col), right(col))
+                   If Not c.HasValue Then Return False
+                   Return If(op = "=", c = 0, If(op = "<>", c <> 0, If(op = ">=", c >= 0, If(op = "<=", c <= 0, If(op = ">", c > 0, c < 0)))))
+               End Function
+    End Function
+
+    ''' <summary>A literal ('text', number, NULL), a column TABLE.COLUMN or CHARINDEX(what, where).</summary>
+    Private Function WhereOperand(t As List(Of String), ByRef i As Integer) As Func(Of Func(Of String, String, Object), Object)
+        If i >= t.Count Then Throw New FormatException("Incorrect syntax near the end of the condition.")
+        Dim token = t(i)
+        i += 1
+        Dim n As Decimal
+        If token.EndsWith("'") Then
+            Dim text = token.Substring(token.IndexOf("'"c) + 1, token.Length - token.IndexOf("'"c) - 2).Replace("''", "'")
+            Return Function(col) text
+        End If
+        If Decimal.TryParse(token, NumberStyles.Float, CultureInfo.InvariantCulture, n) Then Return Function(col) n
+        If token.Equals("NULL", StringComparison.OrdinalIgnoreCase) Then Return Function(col) DBNull.Value
+        If token.Equals("CHARINDEX", StringComparison.OrdinalIgnoreCase) Then
+            WhereExpect(t, i, "(")
+            Dim what = WhereOperand(t, i)
+            WhereExpect(t, i, ",")
+            Dim within = WhereOperand(t, i)
+            WhereExpect(t, i, ")")
+            Return Function(col)
+                       Dim a = what(col), b = within(col)
+                       If TypeOf a Is DBNull OrElse TypeOf b Is DBNull Then Return DBNull.Value
+                       Return CDec(TdsType.ToText(b).IndexOf(TdsType.ToText(a), StringComparison.OrdinalIgnoreCase) + 1)
+                   End Function
+        End If
+        If Not token.Contains(".") Then Throw New FormatException("Invalid column name '" & token & "'.")
+        Dim tc = token.Split("."c)
+        Return Function(col) col(tc(0), tc(tc.Length - 1))
+    End Function
+
+    ''' <summary>Two values compared as SQL Server converts them: dates as dates, numbers as numbers, else as text
+    ''' (case and trailing blanks aside); Nothing when either is NULL.</summary>
+    Private Shared Function CompareValues(a As Object, b As Object) As Integer?
+        If TypeOf a Is DBNull OrElse TypeOf b Is DBNull Then Return Nothing
+        If TypeOf a Is Date OrElse TypeOf b Is Date Then Return TdsType.ToDate(a).CompareTo(TdsType.ToDate(b))
+        Dim x, y As Decimal
+        If Decimal.TryParse(TdsType.ToText(a).Trim(), NumberStyles.Float, CultureInfo.InvariantCulture, x) AndAlso
+           Decimal.TryParse(TdsType.ToText(b).Trim(), NumberStyles.Float, CultureInfo.InvariantCulture, y) Then Return x.CompareTo(y)
+        Return String.Compare(TdsType.ToText(a).TrimEnd(), TdsType.ToText(b).TrimEnd(), StringComparison.OrdinalIgnoreCase)
+    End Function
+
     ''' <summary>A report's figures the database computes and keeps (the monthly sections of 0409664, F664_4_R*_EXPORT*) are
     ''' not kept here: each list of the answer has no rows, each set of totals (every column a sum: TOTAL_*, REST_*, SUM_*)
     ''' one row of zeros, the sums of no rows.</summary>
@@ -1728,7 +1890,7 @@ Public Class SqlStore
     ''' registered on it), a certificate, a correction, 0 those without; @FLAG_OTHER_DOCUMENT the payments identified on
     ''' another document (N_KONTR, D_KONTR); @FLAG_DIRECTION 1 the credits (directions 1, 7, 8), -1 the debits (2, 9, 0);
     ''' @FLAG_STATUS 1 the UK on register (no D_CLOSE), 0 those taken off; UK_SELECT_181 @TYPE 1 contracts, 2 credit
-    ''' agreements; the advanced payment filter's X_BEG..X_END ranges, X_LIST lists "A#B" (currencies by their first three
+    ''' agreements; the advanced payment filter's X_BEG..X_END ranges (the payment report's X_S..X_PO), X_LIST lists "A#B" (currencies by their first three
     ''' characters), @FLAG_PRIZ_OUT 1 set, 2 not set, @TYPE_SCHET_ID the account's type, @NAMEP a part of the counterparty's
     ''' name; PS_SELECT_FOR_PEREOF (16.2) leaves out the UK that already hold a change (UK_MOD) of @D_PS_MOD on the basis
     ''' @PRIZ_PEREOF (the change about to be made, no columns of the UK), or of any basis from @FILTR_D_BEG to @FILTR_D_END.</summary>
@@ -1775,7 +1937,7 @@ Public Class SqlStore
             If kind IsNot Nothing AndAlso kind <> "0" Then rules.Add(Function(r) Normal(Value(r, "IS_CONTRACT")) = If(kind = "2", "0", "1"))
         End If
         If name.StartsWith("OPLATA_SELECT") Then
-            For Each k In passed.Keys.Where(Function(x) x.EndsWith("_BEG") OrElse x.EndsWith("_END") OrElse x.EndsWith("_LIST")).ToList()
+            For Each k In passed.Keys.Where(Function(x) x.EndsWith("_BEG") OrElse x.EndsWith("_END") OrElse x.EndsWith("_LIST") OrElse x.EndsWith("_S") OrElse x.EndsWith("_PO")).ToList()
                 Dim bound = passed(k), column = k.Substring(0, k.LastIndexOf("_"c))
                 passed.Remove(k)
                 If TypeOf bound Is DBNull OrElse TdsType.ToText(bound).Trim() = "" Then Continue For
@@ -1783,7 +1945,7 @@ Public Class SqlStore
                     Dim items = TdsType.ToText(bound).Split("#"c).Select(Function(x) Normal(x)).ToList()
                     rules.Add(Function(r) items.Contains(Normal(Cell(r, column))) OrElse (column.StartsWith("VAL") AndAlso items.Contains(Normal(Left(TdsType.ToText(Cell(r, column)).Trim(), 3)))))
                 Else
-                    Dim upper = k.EndsWith("_END")
+                    Dim upper = k.EndsWith("_END") OrElse k.EndsWith("_PO")
                     rules.Add(Function(r)
                                   Dim v = Cell(r, column)
                                   If TypeOf v Is DBNull Then Return False

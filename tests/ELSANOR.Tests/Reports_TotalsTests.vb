@@ -87,6 +87,47 @@ Public Class Reports_TotalsTests
         Assert.Equal({70D, 0D, 70D, 70D, 0D, 70D}, sums("978"))
     End Sub
 
+    ' 7.2 then 11.20: two payments entered through the payment card (04.03.2024 150 USD credited, 20.03.2024 40 debited)
+    ' and the additional list of payments viewed from «Отчёты → Список платежей (дополнительная форма)» for the client
+    ' and the dates 01.03-10.03.2024: the list holds the first payment only, with its client's name, and so do its totals.
+    <Fact>
+    Public Sub ListOfPaymentsAdditional_ListAndTotalsKeepTheFilteredPayment()
+        Dim shown As String
+        Using jobs As New DocumentJobs(db)
+            jobs.AddPayment("150")
+            jobs.AddPayment("40", direction:="2", dRefer:="20.03.2024")
+            Try
+                Using answers As New ModalAnswers()
+                    answers.Answer(Of FrmOTСHET_OPLATA_2)(
+                        Sub(f)
+                            Dim clients = DirectCast(f.GetType().GetField("DS_Residents", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), DataSet).Tables(0)
+                            Control(Of ComboBox)(f, "cmbResidents").SelectedIndex = 1 + clients.Rows.IndexOf(clients.Rows.Cast(Of DataRow).Single(Function(r) CInt(r("RESIDENT_ID")) = jobs.ResidentID))
+                            Control(Of TextBox)(f, "txtDREF_C").Text = "01.03.2024"
+                            Control(Of TextBox)(f, "txtDREF_PO").Text = "10.03.2024"
+                            Control(Of Button)(f, "btnPrint").PerformClick()
+                        End Sub)
+                    Run(FFrmMain, "mnuListOplataDop_Click")
+                    Dim viewer = DirectCast(GetType(FrmReportViewer).GetField("Viewer", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), Control)
+                    shown = viewer.Controls(0).Text
+                    Assert.True(answers.Texts.Count = 0, String.Join(" | ", answers.Texts))
+                End Using
+            Finally
+                For Each f In Application.OpenForms.OfType(Of FrmReportViewer)().ToList()
+                    f.Dispose()
+                Next
+            End Try
+        End Using
+        Dim table = Function(name As String) shown.Split({vbCrLf, vbLf}, StringSplitOptions.None).SkipWhile(Function(l) Not l.StartsWith(name & " (")).Skip(1).
+                                                   TakeWhile(Function(l) l <> "").Select(Function(l) l.Split("|"c).Select(Function(c) c.Trim()).ToArray()).ToList()
+        Dim list = table("OTCHET_OPLATA_2")
+        Assert.Equal(2, list.Count)
+        Dim payment = list(0).Zip(list(1), Function(c, v) (c, v)).ToDictionary(Function(x) x.c, Function(x) x.v)
+        Assert.Equal({"ООО «Документы»", "04.03.2024", "1", "150"}, {payment("NAMER"), payment("D_REFER"), payment("DIRECTION"), Decimal.Parse(payment("SUMP")).ToString("0")})
+        Dim totals = table("ITOGI_OPLATA")
+        Assert.Equal(2, totals.Count)
+        Assert.Equal({"840", "150", "0", "150", "150", "0", "150"}, totals(1).Select(Function(c, i) If(i = 0, c, Decimal.Parse(c).ToString("0"))).ToArray())
+    End Sub
+
     ' 6.2, 7.1, 9.1 then 6.12: a contract registered (UK) through its card, two payments under it entered through the payment
     ' card (150 USD credited, 40 debited), a PD of the resident's delivery (sign 1) through the PD card, and the UK's
     ' «Основная информация» viewed from the UK list: its subreports list the UK's payments and PD by side, and their
