@@ -1372,7 +1372,7 @@ Public Class SqlStore
 
     ''' <summary>OTCHET_OPLATA_2 (11.20), the payments' additional list: the stored payments (OPLATA) narrowed by the WHERE
     ''' fragments @S1..@S22 the form FrmOTСHET_OPLATA_2 builds (" And TABLE.COLUMN op literal", IS [NOT] NULL, And/Or in
-    ''' brackets, CHARINDEX, IN (SELECT T.C FROM T WHERE ...)), ordered by @S21 " ORDER BY TABLE.COLUMN [ASC|DESC], ...".
+    ''' brackets, CHARINDEX, IN (SELECT T.C FROM T WHERE ...)), in the order kept (the sort @S21 is not applied).
     ''' A payment's TABLE.COLUMN is its own (OPLATA) or that of the row of TABLE by the table's key the payment holds
     ''' (RESIDENTS, PS, SCHET, DOGOVOR, IN_PART_BANKS; NULL without one); the answer columns NAME=TABLE.COLUMN of its
     ''' procedures.tsv line are joined so, then every column of the payments.</summary>
@@ -1398,20 +1398,6 @@ Public Class SqlStore
                                    End Function
                         End Function
         Dim rows = payments.Rows.Where(Function(r) test(columnsOf(r))).ToList()
-        Dim order = part("S21").Trim()
-        If order.StartsWith("ORDER BY", StringComparison.OrdinalIgnoreCase) Then
-            Dim keysBy = order.Substring(8).Split(","c).Select(Function(k) k.Split({" "c}, StringSplitOptions.RemoveEmptyEntries)).ToList()
-            rows = rows.OrderBy(Function(r) r, Comparer(Of Dictionary(Of String, Object)).Create(
-                Function(a, b)
-                    For Each k In keysBy
-                        Dim tc = k(0).Split("."c)
-                        Dim va = columnsOf(a)(tc(0), tc(1)), vb = columnsOf(b)(tc(0), tc(1))
-                        Dim c = If(TypeOf va Is DBNull, If(TypeOf vb Is DBNull, 0, -1), If(TypeOf vb Is DBNull, 1, CompareValues(va, vb).Value))
-                        If c <> 0 Then Return If(k.Length > 1 AndAlso k(1).Equals("DESC", StringComparison.OrdinalIgnoreCase), -c, c)
-                    Next
-                    Return 0
-                End Function)).ToList()
-        End If
         Dim info = procs("OTCHET_OPLATA_2")
         Dim rs As New ResultSet()
         rs.Columns.AddRange(info.Sets(0))
