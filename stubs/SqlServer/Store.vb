@@ -115,7 +115,7 @@ Public Class SqlStore
             If name = "GTD_INSERT" Then Return GtdInsert(args)
             If name = "U172_INFO_CHECK_COMPLIANCE" Then Return GasPaymentCheck(args)
             If name = "PS_LIST_SALDO" Then Return SaldoList(args)
-            If name = "DOGOVOR_SELECT_LIST_OPLATA" OrElse name = "UK_OPLATA_SELECT" Then Return PaymentsOf(name, args)
+            If name = "DOGOVOR_SELECT_LIST_OPLATA" OrElse name = "UK_OPLATA_SELECT" OrElse name = "CRP_VBK_OPLATA_138" Then Return PaymentsOf(name, args)
             If name = "GTD_KVIT_SELECT" OrElse name = "STAT_KVIT_SELECT" Then Return FtsReceipts(name, args)
             If name.EndsWith("_LOG_USERS_SELECT") Then Return LogUsers(name.Substring(0, name.Length - "_USERS_SELECT".Length), args)
             Dim journal = EventLog(name, args)
@@ -125,6 +125,9 @@ Public Class SqlStore
             If name = "P788_QUERY_MAKE" OrElse name = "P788_ES_MAKE" Then Return DtMessage(name, args)
             If Text.RegularExpressions.Regex.IsMatch(name, "^F664_4_R\d_EXPORT") AndAlso procs.ContainsKey(name) AndAlso procs(name).Table = "" Then Return FiguresNotKept(procs(name))
             If name = "VBK_LIST_TO_CB_S102" Then Return ClosedUksToSend(args)
+            If name = "VIOLATIONS_CHECK_RESIDENTS_TYPE" Then Return ClientsWithoutTypeOrResidence(args)
+            If name = "F664_4_PERIOD_CALC_R1" Then Return PeriodSectionI(args, False)
+            If name = "F664_4_CALC_R1" Then FixedReport(args) : PeriodSectionI(args, True)
             ' A VBK logged as sent to the Bank of Russia is stamped with the time it was logged.
             If name = "SEND_LOG_VBK_4212U_INSERT" AndAlso Not args.Any(Function(a) a.Name.Equals("D_SEND", StringComparison.OrdinalIgnoreCase)) Then args.Add(New SqlArg With {.Name = "D_SEND", .Value = Now})
             Dim formed = FormedReport(name, args)
@@ -164,6 +167,15 @@ Public Class SqlStore
             For Each a In args
                 If Not a.Name.StartsWith("#") Then passed(a.Name) = a.Value
             Next
+            ' PS_UK_CONVERT brings back to 138-И (@PRIZ_138 1) only a contract registered before 01.03.2018; a later one: return 30.
+            If name = "PS_UK_CONVERT" AndAlso passed.ContainsKey("PRIZ_138") AndAlso Normal(passed("PRIZ_138")) = "1" AndAlso passed.ContainsKey("PS_ID") Then
+                Dim registered = Lookup("PS", "PS_ID", passed("PS_ID"), "D_PS")
+                If Not TypeOf registered Is DBNull AndAlso TdsType.ToDate(registered) >= New Date(2018, 3, 1) Then
+                    Dim refused = StatusAnswer(30)
+                    refused.Status = 30
+                    Return refused
+                End If
+            End If
             ' The kinds of contracts are read by type (VK.Vid_KontrRead): 0 all, 1 contracts, 2 credit agreements (3, 4: NarrowedBy); PS_SELECT @TYPE 0 all.
             If (name = "VID_KONTR_SELECT" OrElse name = "PS_SELECT") AndAlso passed.ContainsKey("TYPE") AndAlso Normal(passed("TYPE")) = "0" Then passed.Remove("TYPE")
             Dim narrow = NarrowedBy(name, info, passed)
@@ -1517,7 +1529,8 @@ Public Class SqlStore
         Return String.Compare(TdsType.ToText(a).TrimEnd(), TdsType.ToText(b).TrimEnd(), StringComparison.OrdinalIgnoreCase)
     End Function
 
-    ''' <summary>A report's figures the database computes and keeps (the monthly sections of 0409664, F664_4_R*_EXPORT*) are
+    ''' <summary>A report's figures the database computes and keeps (the monthly sections II-VI of 0409664, F664_4_R*_EXPORT*
+    ''' without a table; section I: PeriodSectionI) are
     ''' not kept here: each list of the answer has no rows, each set of totals (every column a sum: TOTAL_*, REST_*, SUM_*)
     ''' one row of zeros, the sums of no rows.</summary>
     Private Shared Function FiguresNotKept(info As ProcInfo) As CallResult
@@ -2448,7 +2461,8 @@ Public Class SqlStore
 
     ''' <summary>DOGOVOR_SELECT_LIST_OPLATA: the payments (OPLATA) of a contract: those of its DOG_ID or of a UK (PS) on it,
     ''' of the version @DOG_NPP (0: all), @TYPE 1 those written off to a UK, 2 the others. UK_OPLATA_SELECT: a UK's payments,
-    ''' OPLATA rows (OPLATA_TYPE 0) and those of its VBK, OPLATA_VBK rows (OPLATA_TYPE 1, OPL_ID their OPL_VBK_ID).</summary>
+    ''' OPLATA rows (OPLATA_TYPE 0) and those of its VBK, OPLATA_VBK rows (OPLATA_TYPE 1, OPL_ID their OPL_VBK_ID); CRP_VBK_OPLATA_138
+    ''' (a credit VBK's operations) the same, those up to @D_CALC, by date.</summary>
     Private Function PaymentsOf(name As String, args As List(Of SqlArg)) As CallResult
         Dim passed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
         For Each a In args
@@ -2457,7 +2471,7 @@ Public Class SqlStore
         Dim arg = Function(n As String) If(passed.ContainsKey(n), Normal(passed(n)), "")
         Dim rowsOf = Function(t As String) If(tables.ContainsKey(t), tables(t).Rows, New List(Of Dictionary(Of String, Object)))
         Dim found As New List(Of Tuple(Of Integer, Dictionary(Of String, Object)))
-        If name = "UK_OPLATA_SELECT" Then
+        If name <> "DOGOVOR_SELECT_LIST_OPLATA" Then
             For Each r In rowsOf("OPLATA").Where(Function(x) Normal(Cell(x, "PS_ID")) = arg("PS_ID"))
                 found.Add(Tuple.Create(0, r))
             Next
@@ -2472,6 +2486,11 @@ Public Class SqlStore
                 If (arg("TYPE") = "1" AndAlso Not toUk) OrElse (arg("TYPE") = "2" AndAlso toUk) Then Continue For
                 found.Add(Tuple.Create(0, r))
             Next
+        End If
+        If name = "CRP_VBK_OPLATA_138" AndAlso passed.ContainsKey("D_CALC") AndAlso Not TypeOf passed("D_CALC") Is DBNull Then
+            Dim calc = TdsType.ToDate(passed("D_CALC")).Date
+            found.RemoveAll(Function(f) Not TypeOf Cell(f.Item2, "D_REFER") Is DBNull AndAlso TdsType.ToDate(Cell(f.Item2, "D_REFER")).Date > calc)
+            found = found.OrderBy(Function(f) If(TypeOf Cell(f.Item2, "D_REFER") Is DBNull, Date.MinValue, TdsType.ToDate(Cell(f.Item2, "D_REFER")))).ToList()
         End If
         Dim cols As New List(Of String)
         If procs.ContainsKey(name) AndAlso procs(name).Sets.Count > 0 Then cols.AddRange(procs(name).Sets(0))
@@ -2497,6 +2516,121 @@ Public Class SqlStore
         If i < 0 Then Return
         Dim seen As New HashSet(Of String)
         rs.Rows.RemoveAll(Function(r) TypeOf r(i) Is DBNull OrElse Not seen.Add(Normal(r(i))))
+    End Sub
+
+    ''' <summary>VIOLATIONS_CHECK_RESIDENTS_TYPE (the 173-FZ warning's check, FrmWARN_173_19_1): the bank's clients
+    ''' (@BANK_ID; a NULL bank is the one bank's) of the user's net number (@NSET; 000 or none sees all) whose type of
+    ''' client (TYPE, named in TYPES_RESIDENTS) or residence (PR_REZ R/N) is not filled; none when all are.</summary>
+    Private Function ClientsWithoutTypeOrResidence(args As List(Of SqlArg)) As CallResult
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim clients As Table = Nothing
+        If Not tables.TryGetValue("RESIDENTS", clients) Then clients = New Table()
+        Dim bank = If(passed.ContainsKey("BANK_ID"), Normal(passed("BANK_ID")), ChrW(0))
+        Dim nset = If(passed.ContainsKey("NSET"), TdsType.ToText(passed("NSET")).Trim(), "")
+        Dim rs As New ResultSet()
+        rs.Columns.AddRange(procs("VIOLATIONS_CHECK_RESIDENTS_TYPE").Sets(0))
+        For Each r In clients.Rows.Where(Function(x) (TypeOf Cell(x, "BANK_ID") Is DBNull OrElse Normal(Cell(x, "BANK_ID")) = bank) AndAlso
+                                             (nset = "" OrElse nset = "000" OrElse TypeOf Cell(x, "NSET") Is DBNull OrElse Normal(Cell(x, "NSET")) = Normal(nset)) AndAlso
+                                             (TypeOf Joined("NAME_TYPE", x) Is DBNull OrElse Not {"R", "N"}.Contains(Normal(Cell(x, "PR_REZ")))))
+            rs.Rows.Add(rs.Columns.Select(Function(c) Value(r, c)).ToArray())
+        Next
+        Dim res As New CallResult()
+        res.Sets.Add(rs)
+        Return res
+    End Function
+
+    ''' <summary>F664_4_PERIOD_CALC_R1, section I of 0409664 for a period (@BANK_ID, @D_BEG, @D_END; Frm664): the bank's
+    ''' payments (OPLATA; a NULL bank is the one bank's) with an operation code dated (D_REFER) in the period, per currency
+    ''' of payment (VALP) and every currency of the period's opening balances (F664_PERIOD_TUNER): credited (directions
+    ''' 1, 7, 8, as ListTotals pairs them) TOTAL_SUM_IN, debited (2, 9, 0) TOTAL_SUM_OUT, the balance REST_BEGIN (0 without
+    ''' one) and REST_END = REST_BEGIN + in - out, kept in F664_4_PERIOD_R1 (and the balance row corrected or added, as the
+    ''' form's return codes 30/40 tell), per operation code SUM_IN/SUM_OUT in F664_4_PERIOD_R1_KODOP; the period's earlier
+    ''' results of the bank go first. Its exports (F664_4_PERIOD_R1_EXPORT*) read those tables. F664_4_CALC_R1 (monthly):
+    ''' the same for the month (@YEAR, @MONTH) or its decade (@N_DEC 1-3: days 1-10, 11-20, 21 on), with the month's
+    ''' opening balances of no type of account (F664_TUNER, TYPE_SCHET empty; not written back), kept in F664_4_R1 and
+    ''' F664_4_R1_KODOP, read by F664_4_R1_EXPORT*.</summary>
+    Private Function PeriodSectionI(args As List(Of SqlArg), monthly As Boolean) As CallResult
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim bank = Normal(passed("BANK_ID"))
+        Dim first, last As Date
+        If monthly Then
+            Dim decade = If(passed.ContainsKey("N_DEC") AndAlso Not TypeOf passed("N_DEC") Is DBNull AndAlso TdsType.ToText(passed("N_DEC")).Trim() <> "", CInt(Amount(passed("N_DEC"))), 0)
+            first = New Date(CInt(Amount(passed("YEAR"))), CInt(Amount(passed("MONTH"))), 1)
+            last = first.AddMonths(1).AddDays(-1)
+            If decade > 0 Then first = first.AddDays(10 * (decade - 1)) : If decade < 3 Then last = first.AddDays(9)
+        Else
+            first = TdsType.ToDate(passed("D_BEG")).Date : last = TdsType.ToDate(passed("D_END")).Date
+        End If
+        Dim kept = If(monthly, "F664_4_R1", "F664_4_PERIOD_R1"), tuner = If(monthly, "F664_TUNER", "F664_PERIOD_TUNER")
+        Dim ofBank = Function(r As Dictionary(Of String, Object)) TypeOf Cell(r, "BANK_ID") Is DBNull OrElse Normal(Cell(r, "BANK_ID")) = bank
+        Dim dated = Function(r As Dictionary(Of String, Object), c As String) TypeOf Cell(r, c) Is Date OrElse TypeOf Cell(r, c) Is String AndAlso TdsType.ToText(Cell(r, c)).Trim() <> ""
+        Dim payments As Table = Nothing, balances As Table = Nothing, results As Table = Nothing, codes As Table = Nothing
+        If Not tables.TryGetValue("OPLATA", payments) Then payments = New Table()
+        If Not tables.TryGetValue(tuner, balances) Then balances = New Table()
+        If Not tables.TryGetValue(kept, results) Then results = New Table()
+        If Not tables.TryGetValue(kept & "_KODOP", codes) Then codes = New Table()
+        Dim paid = payments.Rows.Where(Function(r) ofBank(r) AndAlso dated(r, "D_REFER") AndAlso TdsType.ToDate(Cell(r, "D_REFER")).Date >= first AndAlso
+                                           TdsType.ToDate(Cell(r, "D_REFER")).Date <= last AndAlso TdsType.ToText(Cell(r, "KODOP")).Trim() <> "" AndAlso
+                                           TdsType.ToText(Cell(r, "VALP")).Trim() <> "").ToList()
+        Dim ofMonth = Function(r As Dictionary(Of String, Object)) Normal(Cell(r, "YEAR")) = Normal(passed("YEAR")) AndAlso Normal(Cell(r, "MONTH")) = Normal(passed("MONTH"))
+        Dim own = balances.Rows.Where(Function(r) ofBank(r) AndAlso If(monthly, ofMonth(r) AndAlso TdsType.ToText(Cell(r, "TYPE_SCHET")).Trim() = "",
+                                          dated(r, "D_BEG") AndAlso TdsType.ToDate(Cell(r, "D_BEG")).Date = first AndAlso dated(r, "D_END") AndAlso TdsType.ToDate(Cell(r, "D_END")).Date = last)).ToList()
+        Dim currencies = own.Select(Function(r) TdsType.ToText(Cell(r, "KVAL")).Trim()).Concat(paid.Select(Function(r) TdsType.ToText(Cell(r, "VALP")).Trim())).
+                             Where(Function(v) v <> "").Distinct().OrderBy(Function(v) v, StringComparer.Ordinal).ToList()
+        Dim period = Function(r As Dictionary(Of String, Object)) ofBank(r) AndAlso If(monthly, ofMonth(r), dated(r, "D_BEG") AndAlso TdsType.ToDate(Cell(r, "D_BEG")).Date = first)
+        ' The keys of a result row: the period's dates, or the month and decade.
+        Dim keyed = Function(values As Dictionary(Of String, Object))
+                        If monthly Then
+                            values("YEAR") = passed("YEAR") : values("MONTH") = passed("MONTH") : values("N_DEC") = If(passed.ContainsKey("N_DEC"), passed("N_DEC"), DBNull.Value)
+                        Else
+                            values("D_BEG") = first : values("D_END") = last
+                        End If
+                        Return values
+                    End Function
+        results.Rows.RemoveAll(Function(r) period(r))
+        codes.Rows.RemoveAll(Function(r) period(r))
+        Dim sums = Function(rows As IEnumerable(Of Dictionary(Of String, Object)), directions As String()) rows.Where(Function(r) directions.Contains(Normal(Cell(r, "DIRECTION")))).Sum(Function(r) Amount(Cell(r, "SUMP")))
+        Dim credit = {"1", "7", "8"}, debit = {"2", "9", "0"}
+        For Each kval In currencies
+            Dim ofCurrency = paid.Where(Function(r) TdsType.ToText(Cell(r, "VALP")).Trim() = kval).ToList()
+            Dim balance = own.FirstOrDefault(Function(r) TdsType.ToText(Cell(r, "KVAL")).Trim() = kval)
+            Dim restBegin = If(balance Is Nothing, 0D, Amount(Cell(balance, "REST_BEGIN")))
+            Dim restEnd = restBegin + sums(ofCurrency, credit) - sums(ofCurrency, debit)
+            If monthly Then
+            ElseIf balance Is Nothing Then
+                AddRow("F664_PERIOD_TUNER", balances, New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {
+                    {"BANK_ID", passed("BANK_ID")}, {"D_BEG", first}, {"D_END", last}, {"KVAL", kval}, {"REST_BEGIN", 0D}, {"REST_END", restEnd}})
+            Else
+                balance("REST_END") = restEnd : AddColumn(balances, "REST_END")
+            End If
+            AddRow(kept, results, keyed(New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {
+                {"BANK_ID", passed("BANK_ID")}, {"KVAL", kval}, {"NAMEV", Lookup("VALW", "KOD", kval, "NAMEV")},
+                {"REST_BEGIN", restBegin}, {"REST_END", restEnd}, {"TOTAL_SUM_OUT", sums(ofCurrency, debit)}, {"TOTAL_SUM_IN", sums(ofCurrency, credit)}}))
+            For Each code In ofCurrency.GroupBy(Function(r) TdsType.ToText(Cell(r, "KODOP")).Trim()).OrderBy(Function(g) g.Key, StringComparer.Ordinal)
+                AddRow(kept & "_KODOP", codes, keyed(New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {
+                    {"BANK_ID", passed("BANK_ID")}, {"KVAL", kval}, {"KODOP", code.Key}, {"SUM_OUT", sums(code, debit)}, {"SUM_IN", sums(code, credit)}}))
+            Next
+        Next
+        tables(kept) = results : tables(kept & "_KODOP") = codes : tables(tuner) = balances
+        Save()
+        Dim res = StatusAnswer(0)
+        res.Outputs("RC") = 0
+        Return res
+    End Function
+
+    ''' <summary>F664_4_CALC_R1 with a @DATE_FIX (the 0409664 report of a month formed with «Зафиксировать состояние
+    ''' отчётности»: Frm664, Frm664_KLIKO) records the fix in the journal the comparison of earlier periods lists
+    ''' (F664_4_R1_FIX, Frm664CalcAmountPrevMonth): bank, year, month, the time, the user (UID, FIO his name, N_SET his
+    ''' net number), not deleted. The calculation then goes on as usual.</summary>
+    Private Sub FixedReport(args As List(Of SqlArg))
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        If Not passed.ContainsKey("DATE_FIX") OrElse TypeOf passed("DATE_FIX") Is DBNull OrElse TdsType.ToText(passed("DATE_FIX")).Trim() = "" Then Return
+        Dim journal As Table = Nothing
+        If Not tables.TryGetValue("F664_4_R1_FIX", journal) Then journal = New Table()
+        Dim uid = If(passed.ContainsKey("UID"), passed("UID"), DBNull.Value)
+        AddRow("F664_4_R1_FIX", journal, New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {
+            {"BANK_ID", passed("BANK_ID")}, {"UID", uid}, {"MARK", False}, {"DATE_FIX", TdsType.ToDate(passed("DATE_FIX"))}, {"YEAR", passed("YEAR")},
+            {"MONTH", passed("MONTH")}, {"N_SET", Lookup("USERS", "UID", uid, "NSET")}, {"FIO", Lookup("USERS", "UID", uid, "NAME")}, {"DEL_FLAG", False}})
     End Sub
 
 End Class

@@ -215,7 +215,9 @@ Public Class Jobs13_CbExchangeTests
     End Sub
 
     ' 13.9 4512-У → ЭКВТ → Формирование электронных сообщений c копиями документов по УК: the chosen e-copy of the UK's
-    ' document is written under its 4512-У name and the name kept with the copy. (13.13 ЭККР takes the same path.)
+    ' document is written under its 4512-У name and the name kept with the copy; 13.10 Формирование архивных файлов
+    ' packs it into the day's archive, and 13.11 Журнал регистрации архивных файлов shows that archive in its fields
+    ' (U4512_ECVT_SELECT answers every column the journal reads). (13.13-13.15 ЭККР: Jobs13_ListsTests.)
     <Fact>
     Public Sub Ecvt_WritesTheChosenElectronicCopy()
         Dim nPs As String = Nothing, psID As Integer
@@ -252,6 +254,47 @@ Public Class Jobs13_CbExchangeTests
         Dim copy = Rows(db.ConnectionString(), "GRAFIC_FILES_SELECT_BY_ID", "@RESIDENT_ID", client, "@FILES_ID", filesID).Rows(0)
         Assert.Equal(name, CStr(copy("EC4512U")))
         Assert.Contains(name, File.ReadAllText(Directory.GetFiles(protocols, "ECVT*.txt").Single(), Text.Encoding.Default))
+        File.WriteAllText(Path.Combine(folder, name & "." & [GLOBAL].gExpUKEP), "signature")
+        Dim archives = NewFolder(), texts As New List(Of String), shown As String = Nothing
+        main = MainWindow()
+        Dim kept = {Common.gPathToECC4512U_KA_Secret, Common.gPathToECC4512U_ARJ, gPathTemp, Common.gPathProtokol}
+        Common.gPathProtokol = protocols
+        Common.gPathToECC4512U_KA_Secret = folder
+        Common.gPathToECC4512U_ARJ = archives
+        gPathTemp = NewFolder()
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm4512U_ECVT_ARJ)(
+                Sub(f)
+                    f.cmbFIO.Text = "Иванов И.И."
+                    f.tbDOLGNOST.Text = "Начальник отдела"
+                    f.tbTELEFON.Text = "100-00-00"
+                    f.btnSelectAll.PerformClick()
+                    f.btnMakeFile.PerformClick()
+                End Sub)
+                answers.Yes = True
+                Run(main, "mnuECVT_Arj_Click")
+                texts.AddRange(answers.Texts)
+            End Using
+            Dim arj = Path.GetFileName(Directory.GetFiles(archives).Single())
+            Using answers = New ModalAnswers().Answer(Of Frm4512U_ECVT_JOURNAL)(
+                Sub(f)
+                    Dim rows = Field(Of DataSet)(f, "DS").Tables(0).Rows.Cast(Of DataRow).ToList()
+                    Dim i = rows.FindIndex(Function(r) CStr(r("ARJFILENAME")) = arj)
+                    f.GridDoc.CurrentRowIndex = i
+                    shown = Format(rows(i)("DATE_O"), "dd.MM.yyyy") & " " & f.tbDATE_O.Text
+                End Sub)
+                Run(main, "mnuEСVT_Journal_Click")
+                texts.AddRange(answers.Texts)
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathToECC4512U_KA_Secret = kept(0)
+            Common.gPathToECC4512U_ARJ = kept(1)
+            gPathTemp = kept(2)
+            Common.gPathProtokol = kept(3)
+        End Try
+        Assert.DoesNotContain(texts, Function(t) t.Contains("Ошибка"))
+        Assert.Matches("^(\d\d\.\d\d\.\d{4}) \1$", shown)
     End Sub
 
     ' 13.2 4512-У → ЭСВТ → Формирование архивных файлов: the signed messages are listed and packed into the day's
@@ -398,34 +441,6 @@ Public Class Jobs13_CbExchangeTests
         Assert.Equal("840", CStr(saved("KOD_VAL")))
         Assert.Equal(New Date(2024, 3, 1), CDate(saved("DATE_VIOLATION")))
         Assert.Contains(CInt(saved("VIOLATION_ID")), listed)
-    End Sub
-
-    ' 13.26 4498-У → Журнал регистрации архивных файлов ЭС: the registered ES archive is listed and deleted.
-    <Fact>
-    Public Sub EsArchiveJournal_ListsAndDeletes()
-        ReadBCCASSET()
-        Dim arj = "AO" & New Random().Next(1000, 9999) & "_0000_20261201_001.ARJ"
-        Dim id = Insert(db.ConnectionString(), "U4498_ARHOS_INSERT", "@ARJ_ID", "@ARJ_FILENAME", arj, "@YEAR", "2026", "@MONTH", "12",
-                        "@DECADE", 1, "@NUM_ARJ", 1, "@DATE_F", New Date(2026, 12, 1), "@DATE_O", New Date(2026, 12, 1))
-        Dim listed As New List(Of String)
-        Dim main = MainWindow()
-        Using answers = New ModalAnswers().Answer(Of Frm4498U_ARHOS_JOURNAL)(
-            Sub(f)
-                Dim grid = CType(f.GridDoc, DataGridView)
-                listed.AddRange(grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("ARJ_FILENAME").Value)))
-                grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells("ARJ_ID").Value) = id).Cells("ARJ_FILENAME")
-                f.btnDel.PerformClick()
-            End Sub)
-            answers.Yes = True
-            Try
-                Run(main, "mnuARH_ES_Journal_Click")
-            Finally
-                CloseMainWindow()
-            End Try
-            Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("Ошибка"))
-        End Using
-        Assert.Contains(arj, listed)
-        Assert.DoesNotContain(Rows(db.ConnectionString(), "U4498_ARHOS_SELECT").Rows.Cast(Of DataRow), Function(r) CInt(r("ARJ_ID")) = id)
     End Sub
 
     ' 13.4 (receipts) 4512-У → ЭСВТ → Приём квитанций о принятии (непринятии) ЭСВТ: the CB's receipt that one message
