@@ -1770,6 +1770,12 @@ Public Class SqlStore
         Dim other = take("FLAG_OTHER_DOCUMENT"), direction = take("FLAG_DIRECTION")
         If other IsNot Nothing Then rules.Add(Function(r) (has(r, "N_KONTR") OrElse has(r, "D_KONTR")) = (other <> "0"))
         If direction IsNot Nothing Then rules.Add(Function(r) If(direction = "1", {"1", "7", "8"}, {"2", "9", "0"}).Contains(Normal(Cell(r, "DIRECTION"))))
+        ' The lists of contracts, payments and PD send the kinds their «код вида» menus name as one string of digits
+        ' ("12349", "56", "1"): the rows whose contract (UK) is of one of those kinds.
+        If name = "DOGOVOR_SELECT_LAST_NPP" OrElse name = "OPLATA_SELECT_181" OrElse name = "SPR_CONFIRM_SELECT_PD_181I" Then
+            Dim kinds = take("VID_KONTR")
+            If kinds IsNot Nothing Then rules.Add(Function(r) KindOf(r) <> "" AndAlso kinds.Contains(KindOf(r)))
+        End If
         If name = "UK_SELECT_181" Then
             Dim kind = take("TYPE")
             If kind IsNot Nothing AndAlso kind <> "0" Then rules.Add(Function(r) Normal(Value(r, "IS_CONTRACT")) = If(kind = "2", "0", "1"))
@@ -1798,6 +1804,21 @@ Public Class SqlStore
             If partner IsNot Nothing Then rules.Add(Function(r) TdsType.ToText(Value(r, "NAMEP")).ToUpperInvariant().Contains(partner))
         End If
         Return Function(r) narrow(r) AndAlso rules.All(Function(x) x(r))
+    End Function
+
+    ''' <summary>The kind of contract (one digit) of a contract's row, or of a payment's or PD's contract or UK (the UK's
+    ''' contract, else the kind digit of its number, VK.4.vb:86); "" when it has none.</summary>
+    Private Function KindOf(r As Dictionary(Of String, Object)) As String
+        Dim kind = Value(r, "VID_KONTR")
+        If TypeOf kind Is DBNull AndAlso Not TypeOf Cell(r, "DOG_ID") Is DBNull Then kind = Lookup("DOGOVOR", "DOG_ID", Cell(r, "DOG_ID"), "VID_KONTR")
+        Dim ps As Table = Nothing
+        If TypeOf kind Is DBNull AndAlso Not TypeOf Cell(r, "PS_ID") Is DBNull AndAlso Not r.ContainsKey("N_PS") AndAlso tables.TryGetValue("PS", ps) Then
+            Dim uk = ps.Rows.FirstOrDefault(Function(x) Normal(Cell(x, "PS_ID")) = Normal(Cell(r, "PS_ID")))
+            If uk IsNot Nothing AndAlso uk IsNot r Then Return KindOf(uk)
+        End If
+        Dim number = TdsType.ToText(Cell(r, "N_PS"))
+        If TypeOf kind Is DBNull AndAlso number.Length >= 20 Then kind = number.Substring(19, 1)
+        Return If(TypeOf kind Is DBNull, "", TdsType.ToText(kind).Trim())
     End Function
 
     ''' <summary>Whether a kind of contract is a credit agreement's (its VID_KONTR row of TYPE 2).</summary>

@@ -58,6 +58,32 @@ Public Class Db_FiltersTests
     End Sub
 
     <Fact>
+    Public Sub FilterContractKinds_ListTheContractsAndPaymentsOfTheKinds() ' 5.x, 7.1 «Код вида контракта» (@VID_KONTR "12349", "56")
+        Using jobs As New DocumentJobs(db)
+            Dim loose = jobs.AddPayment("10")
+            Dim ps = jobs.RegisterUK()
+            jobs.RegisterUK(credit:=True)
+            Dim nPS = CStr(jobs.Rows("UK_SELECT", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single(Function(r) CInt(r("PS_ID")) = ps)("N_PS")).Trim()
+            Dim underUk = jobs.AddPayment("100", nPS:=nPS)
+            Dim contracts = jobs.Open(Of FrmMDI_DOGOVOR)(MDI.MDIForm.Dogovor)
+            Dim payments = jobs.Open(Of FrmMDI_OPLATA)(MDI.MDIForm.Oplata)
+            Try
+                Choose(contracts, contracts.DOGContextMenuFilter, contracts.menuFilterContractType_12349)
+                Assert.Equal({"К-1"}, Listed(contracts, "N_KONTR"))
+                Choose(contracts, contracts.DOGContextMenuFilter, contracts.menuFilterContractType_56)
+                Assert.Equal({"КД-2"}, Listed(contracts, "N_KONTR"))
+                Choose(payments, payments.DocumentsContextMenuFilter, payments.menuFilterContractType_12349)
+                Assert.Equal({underUk}, Jobs07_PaymentsTests.Listed(payments).ToArray())
+                Choose(payments, payments.DocumentsContextMenuFilter, payments.menuFilterContractType_56)
+                Assert.Empty(Jobs07_PaymentsTests.Listed(payments))
+            Finally
+                FrmMDI_DOGOVOR.Filter = FrmMDI_DOGOVOR.FilterDogovor.NoFilter
+                FrmMDI_OPLATA.Filter = 0
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub FilterDirectionAndAdvancedFilter_NarrowThePayments() ' 7.1 «Списание» (@FLAG_DIRECTION -1), «Расширенный фильтр» (sums)
         Using jobs As New DocumentJobs(db)
             Dim credited = jobs.AddPayment("100", "1")
@@ -111,6 +137,46 @@ Public Class Db_FiltersTests
         End Using
         Return CStr(jobs.Rows("SPR_VAL_OPR_SELECT_VO", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single(Function(r) CStr(r("N_UVED")) = nUved)("SPR_ID"))
     End Function
+
+    <Fact>
+    Public Sub OperationUnderUk_IsSavedInTheUksCurrencyAndFilteredByUk() ' 8.1 a VO under a UK; «ВО по УК: все» (@FLAG_UK 1)
+        Using jobs As New DocumentJobs(db)
+            Operation(jobs, "У-1", contract:=False)
+            Dim ps = jobs.RegisterUK()
+            Dim nPS = CStr(jobs.Rows("UK_SELECT", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single(Function(r) CInt(r("PS_ID")) = ps)("N_PS")).Trim()
+            Dim frm = jobs.Open(Of FrmMDI_VO)(MDI.MDIForm.VO)
+            Dim valk As String = Nothing, offered As String() = Nothing
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmSPR_VAL_OPRD_181I)(
+                    Sub(d)
+                        d.tbD_PRED.Text = "02.04.2024"
+                        d.cmbDIRECTION.SelectedIndex = d.cmbDIRECTION.FindString("1")
+                        d.tbN_UVED.Text = "У-2"
+                        d.tbD_UVED.Text = "01.04.2024"
+                        d.tbD_SPR.Text = "01.04.2024"
+                        d.cmbPS.SelectedIndex = d.cmbPS.FindString(nPS)
+                        offered = d.cmbVALK.Items.Cast(Of Object).Select(Function(x) CStr(x)).ToArray()
+                        valk = d.cmbVALK.Text
+                        d.cmbKODOP.SelectedIndex = d.cmbKODOP.FindStringExact("10100")
+                        d.cmbVALP.Text = "840"
+                        d.tbSUMP.Text = "100"
+                        d.tbSUMK.Text = "100"
+                        d.cmbPR_PRED_DOC.SelectedIndex = 4
+                        d.cmdAdd.PerformClick()
+                    End Sub)
+                frm.Add("2")
+                Assert.True(answers.Texts.Any(Function(t) t.Contains("Справка добавлена.")), String.Join(" | ", answers.Texts))
+            End Using
+            Assert.Equal({"840"}, offered) ' the UK's currencies (PS_VALUTES), its contract's
+            Assert.Equal("840", valk)
+            Try
+                Choose(frm, frm.DocumentsContextMenuFilter, frm.menuFilterUK)
+                Assert.Equal({"У-2"}, Listed(frm, "N_UVED"))
+            Finally
+                FrmMDI_VO.Filter = FrmMDI_VO.FilterVO.All
+            End Try
+        End Using
+    End Sub
 
     <Fact>
     Public Sub FilterOperationsByContract_ListsOnlyTheOperationsUnderAContract() ' 8.1 «ВО по контрактам: все» (@FLAG_DOGOVOR 1)
