@@ -1728,7 +1728,7 @@ Public Class SqlStore
     ''' registered on it), a certificate, a correction, 0 those without; @FLAG_OTHER_DOCUMENT the payments identified on
     ''' another document (N_KONTR, D_KONTR); @FLAG_DIRECTION 1 the credits (directions 1, 7, 8), -1 the debits (2, 9, 0);
     ''' @FLAG_STATUS 1 the UK on register (no D_CLOSE), 0 those taken off; UK_SELECT_181 @TYPE 1 contracts, 2 credit
-    ''' agreements; the advanced payment filter's X_BEG..X_END ranges, X_LIST lists "A#B" (currencies by their first three
+    ''' agreements, @FLAG_ACCEPT 1 the UK accepted from another bank; the lists' @VID_KONTR a list of kinds; the advanced payment filter's X_BEG..X_END ranges, X_LIST lists "A#B" (currencies by their first three
     ''' characters), @FLAG_PRIZ_OUT 1 set, 2 not set, @TYPE_SCHET_ID the account's type, @NAMEP a part of the counterparty's
     ''' name; PS_SELECT_FOR_PEREOF (16.2) leaves out the UK that already hold a change (UK_MOD) of @D_PS_MOD on the basis
     ''' @PRIZ_PEREOF (the change about to be made, no columns of the UK), or of any basis from @FILTR_D_BEG to @FILTR_D_END.</summary>
@@ -1779,6 +1779,15 @@ Public Class SqlStore
         If name = "UK_SELECT_181" Then
             Dim kind = take("TYPE")
             If kind IsNot Nothing AndAlso kind <> "0" Then rules.Add(Function(r) Normal(Value(r, "IS_CONTRACT")) = If(kind = "2", "0", "1"))
+            ' «Принятые на обслуживание из другого банка» (@FLAG_ACCEPT 1): the UK with a registration record dated as accepted
+            ' for servicing on a transfer (D_OFORM_PEREVOD, which a UK's first record never has; the acceptance 16.12 and the
+            ' card's transfer records write it).
+            Dim records As Table = Nothing
+            If take("FLAG_ACCEPT") = "1" Then
+                Dim accepted = New HashSet(Of String)(If(tables.TryGetValue("PS_PEREVOD", records), records.Rows, New List(Of Dictionary(Of String, Object))).
+                    Where(Function(x) Not TypeOf Cell(x, "D_OFORM_PEREVOD") Is DBNull).Select(Function(x) Normal(Cell(x, "PS_ID"))))
+                rules.Add(Function(r) accepted.Contains(Normal(Cell(r, "PS_ID"))))
+            End If
         End If
         If name.StartsWith("OPLATA_SELECT") Then
             For Each k In passed.Keys.Where(Function(x) x.EndsWith("_BEG") OrElse x.EndsWith("_END") OrElse x.EndsWith("_LIST")).ToList()

@@ -58,6 +58,42 @@ Public Class Db_FiltersTests
     End Sub
 
     <Fact>
+    Public Sub FilterAcceptedFromAnotherBank_ListsTheUkTransferredHere() ' 6.1 «Принятые на обслуживание из другого банка» (@FLAG_ACCEPT 1)
+        Using jobs As New DocumentJobs(db)
+            jobs.RegisterUK()
+            Dim accepted = jobs.RegisterUK()
+            Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+            ' The UK's registration records in its card: the first one that of the bank it came from, closed on the transfer
+            ' (6.1.1), then this bank's, dated as accepted for servicing.
+            Dim record = Sub(card As Form, button As String, regnb As String, accept As String, closed As String)
+                             Jobs06_UkMoreTests.WhenOpen(Of FrmUK_Perevod)(Sub(p)
+                                                                               p.tbREGNB1.Text = regnb.Split("/"c)(0)
+                                                                               p.tbREGNB2.Text = regnb.Split("/"c)(1)
+                                                                               p.tbD_OFORM_PEREVOD.Text = accept
+                                                                               p.tbD_CLOSE.Text = closed
+                                                                               p.cmbO_CLOSE.Text = If(closed = "", "", "6.1.1")
+                                                                               DocumentJobs.Handler(p, "btnSave_Click", p, EventArgs.Empty)
+                                                                           End Sub)
+                             DocumentJobs.Handler(card, button, card, EventArgs.Empty)
+                         End Sub
+            jobs.Driving(Of FrmUK_Contract)(Sub() frm.Edit(),
+                Sub(card) Jobs06_UkMoreTests.OnCard(card, Sub()
+                                                              card.gridPerevod.SetCurrentRow(0)
+                                                              record(card, "btnEditPerevod_Click", "2222/0000", "", Format(gBaseDate.AddDays(-10), "dd.MM.yyyy"))
+                                                              record(card, "btnAddPerevod_Click", BCCAS.Current.Bank.REGNB, Format(gBaseDate.AddDays(-5), "dd.MM.yyyy"), "")
+                                                              DocumentJobs.Handler(card, "btnSave_Click", card, EventArgs.Empty)
+                                                          End Sub), DialogResult.Yes)
+            Assert.True("Изменения внесены в базу данных." = jobs.Messages.Last(), String.Join(" | ", jobs.Messages))
+            Try
+                Choose(frm, frm.DocumentsContextMenuFilter, frm.menuFilterAccept)
+                Assert.Equal({CStr(accepted)}, Listed(frm, "PS_ID"))
+            Finally
+                FrmMDI_UK.Filter = FrmMDI_UK.FilterUK.All
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub FilterContractKinds_ListTheContractsAndPaymentsOfTheKinds() ' 5.x, 7.1 «Код вида контракта» (@VID_KONTR "12349", "56")
         Using jobs As New DocumentJobs(db)
             Dim loose = jobs.AddPayment("10")

@@ -85,10 +85,11 @@ Namespace BCCAS.Data
             Select Case style
                 Case StyleFormat.Date, StyleFormat.D, StyleFormat.Data, StyleFormat.DATE_STYLE, StyleFormat.DateFormat, StyleFormat.DateFormat2,
                      StyleFormat.DateString, StyleFormat.ShortDate, StyleFormat.ShortDateY4, StyleFormat.StyleDate, StyleFormat.FormatDate,
-                     StyleFormat.GridDateStyle, StyleFormat.Date_DDMMYYYY, StyleFormat.DateFl1, StyleFormat.DayMonthYear
+                     StyleFormat.GridDateStyle, StyleFormat.Date_DDMMYYYY, StyleFormat.DateFl1, StyleFormat.DayMonthYear, StyleFormat.DateTime_Format
+                    ' (DATETIME_FORMAT: the UK card's transfer dates, which the card reads back as dd.MM.yyyy, FrmUK_Contract.9.vb.)
                     Return "dd.MM.yyyy"
                 Case StyleFormat.DateTime, StyleFormat.Date_Time, StyleFormat.Date_DateAndTime, StyleFormat.DateTime_DateAndTime,
-                     StyleFormat.DateTimeStyle, StyleFormat.DateTime_Format, StyleFormat.StandartDateTime, StyleFormat.DateDMYHms, StyleFormat.G
+                     StyleFormat.DateTimeStyle, StyleFormat.StandartDateTime, StyleFormat.DateDMYHms, StyleFormat.G
                     Return "dd.MM.yyyy HH:mm:ss"
                 Case StyleFormat.DateTime_DDMMYYYY_HHMM, StyleFormat.DateTimeFix4
                     Return "dd.MM.yyyy HH:mm"
