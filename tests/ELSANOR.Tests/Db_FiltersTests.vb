@@ -94,15 +94,17 @@ Public Class Db_FiltersTests
     End Sub
 
     <Fact>
-    Public Sub FilterContractKinds_ListTheContractsAndPaymentsOfTheKinds() ' 5.x, 7.1 «Код вида контракта» (@VID_KONTR "12349", "56")
+    Public Sub FilterContractKinds_ListTheContractsPaymentsAndPdOfTheKinds() ' 5.1, 7.1, 9.1 «Код вида контракта» (@VID_KONTR "12349", "56")
         Using jobs As New DocumentJobs(db)
             Dim loose = jobs.AddPayment("10")
             Dim ps = jobs.RegisterUK()
             jobs.RegisterUK(credit:=True)
             Dim nPS = CStr(jobs.Rows("UK_SELECT", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single(Function(r) CInt(r("PS_ID")) = ps)("N_PS")).Trim()
             Dim underUk = jobs.AddPayment("100", nPS:=nPS)
+            jobs.AddDocument(ps, "А-1", "70")
             Dim contracts = jobs.Open(Of FrmMDI_DOGOVOR)(MDI.MDIForm.Dogovor)
             Dim payments = jobs.Open(Of FrmMDI_OPLATA)(MDI.MDIForm.Oplata)
+            Dim documents = jobs.Open(Of FrmMDI_PD)(MDI.MDIForm.PD)
             Try
                 Choose(contracts, contracts.DOGContextMenuFilter, contracts.menuFilterContractType_12349)
                 Assert.Equal({"К-1"}, Listed(contracts, "N_KONTR"))
@@ -112,9 +114,14 @@ Public Class Db_FiltersTests
                 Assert.Equal({underUk}, Jobs07_PaymentsTests.Listed(payments).ToArray())
                 Choose(payments, payments.DocumentsContextMenuFilter, payments.menuFilterContractType_56)
                 Assert.Empty(Jobs07_PaymentsTests.Listed(payments))
+                Choose(documents, documents.DocumentsContextMenuFilter, documents.menuFilterContractType_56)
+                Assert.Empty(Listed(documents, "N_GTD"))
+                Choose(documents, documents.DocumentsContextMenuFilter, documents.menuFilterContractType_12349)
+                Assert.Equal({"А-1"}, Listed(documents, "N_GTD"))
             Finally
                 FrmMDI_DOGOVOR.Filter = FrmMDI_DOGOVOR.FilterDogovor.NoFilter
                 FrmMDI_OPLATA.Filter = 0
+                FrmMDI_PD.Filter = FrmMDI_PD.FilterPD.All
             End Try
         End Using
     End Sub
