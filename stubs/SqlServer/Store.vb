@@ -1732,7 +1732,8 @@ Public Class SqlStore
     ''' registered on it), a certificate, a correction, 0 those without; @FLAG_OTHER_DOCUMENT the payments identified on
     ''' another document (N_KONTR, D_KONTR); @FLAG_DIRECTION 1 the credits (directions 1, 7, 8), -1 the debits (2, 9, 0);
     ''' @FLAG_STATUS 1 the UK on register (no D_CLOSE), 0 those taken off; UK_SELECT_181 @TYPE 1 contracts, 2 credit
-    ''' agreements, @FLAG_ACCEPT 1 the UK accepted from another bank; the lists' @VID_KONTR a list of kinds; the advanced payment filter's X_BEG..X_END ranges, X_LIST lists "A#B" (currencies by their first three
+    ''' agreements, @FLAG_ACCEPT 1 the UK accepted from another bank; the lists' @VID_KONTR a list of kinds; VIDOP_SELECT
+    ''' @TYPE the operation codes for contracts (1) or credit agreements (2); the advanced payment filter's X_BEG..X_END ranges, X_LIST lists "A#B" (currencies by their first three
     ''' characters), @FLAG_PRIZ_OUT 1 set, 2 not set, @TYPE_SCHET_ID the account's type, @NAMEP a part of the counterparty's
     ''' name; PS_SELECT_FOR_PEREOF (16.2) leaves out the UK that already hold a change (UK_MOD) of @D_PS_MOD on the basis
     ''' @PRIZ_PEREOF (the change about to be made, no columns of the UK), or of any basis from @FILTR_D_BEG to @FILTR_D_END.</summary>
@@ -1779,6 +1780,12 @@ Public Class SqlStore
         If name = "DOGOVOR_SELECT_LAST_NPP" OrElse name = "OPLATA_SELECT_181" OrElse name = "SPR_CONFIRM_SELECT_PD_181I" Then
             Dim kinds = take("VID_KONTR")
             If kinds IsNot Nothing Then rules.Add(Function(r) KindOf(r) <> "" AndAlso kinds.Contains(KindOf(r)))
+        End If
+        ' VIDOP_SELECT @TYPE (Read_VIDOP_DS_2): 1 the operation codes used in payments under contracts, 2 under credit agreements,
+        ' leaving out those whose flag the codes' tuner (FrmTunerVIDOP: KODOP_FOR_KONTRAKT, KODOP_FOR_KREDIT) removed; 0 all.
+        If name = "VIDOP_SELECT" Then
+            Dim list = take("TYPE")
+            If list = "1" OrElse list = "2" Then rules.Add(Function(r) Normal(Cell(r, If(list = "1", "KODOP_FOR_KONTRAKT", "KODOP_FOR_KREDIT"))) <> "0")
         End If
         If name = "UK_SELECT_181" Then
             Dim kind = take("TYPE")

@@ -200,7 +200,7 @@ Public Class Db_FiltersTests
                         d.cmbPS.SelectedIndex = d.cmbPS.FindString(nPS)
                         offered = d.cmbVALK.Items.Cast(Of Object).Select(Function(x) CStr(x)).ToArray()
                         valk = d.cmbVALK.Text
-                        d.cmbKODOP.SelectedIndex = d.cmbKODOP.FindStringExact("10100")
+                        d.cmbKODOP.SelectedIndex = 0 ' the first code used under contracts
                         d.cmbVALP.Text = "840"
                         d.tbSUMP.Text = "100"
                         d.tbSUMK.Text = "100"
