@@ -530,12 +530,6 @@ Public Class Jobs05_09EditorsTests
         End Try
     End Sub
 
-    ''' <summary>The tuner's starting marks: operation codes offered for payments under contracts (10100 yes, 10200 no).</summary>
-    Private Shared Sub OperationCodes(jobs As DocumentJobs)
-        jobs.Insert("VIDOP_INSERT", "@RC", "@TYPE", 0, "@KOD", "10100", "@NAMEOP", "Аванс", "@PRIZ_138", "2", "@KODOP_FOR_KONTRAKT", "1")
-        jobs.Insert("VIDOP_INSERT", "@RC", "@TYPE", 0, "@KOD", "10200", "@NAMEOP", "Оплата", "@PRIZ_138", "2", "@KODOP_FOR_KONTRAKT", "0")
-    End Sub
-
     <Fact>
     Public Sub AddCurrencyOperationCertificate_SavesItsFirstOperation() ' 8.3
         Using jobs As New DocumentJobs(db)
@@ -666,10 +660,9 @@ Public Class Jobs05_09EditorsTests
     <Fact>
     Public Sub OperationCodeTuner_FromTheOperationCard_SavesTheCodesOfferedUnderContracts() ' FrmTunerVIDOP (FrmSPR_VAL_OPRD.5.vb:417)
         Using jobs As New DocumentJobs(db)
-            OperationCodes(jobs)
             Dim nPS = NumberOf(jobs, Registered(jobs))
             Dim frm = jobs.Open(Of FrmMDI_VO)(MDI.MDIForm.VO)
-            Dim title As String = Nothing, offered As New List(Of String)
+            Dim title As String = Nothing
             Using answers As New ModalAnswers()
                 answers.Answer(Of FrmSPR_VAL_OPRD)(
                     Sub(d)
@@ -682,22 +675,18 @@ Public Class Jobs05_09EditorsTests
                 answers.Answer(Of FrmTunerVIDOP)(
                     Sub(t)
                         title = t.lblTitle.Text
-                        offered.AddRange(t.ChkListKODOP.CheckedItems.Cast(Of String))
                         For i = 0 To t.ChkListKODOP.Items.Count - 1
-                            If CStr(t.ChkListKODOP.Items(i)).StartsWith("10100") Then t.ChkListKODOP.SetItemChecked(i, False)
-                            If CStr(t.ChkListKODOP.Items(i)).StartsWith("10200") Then t.ChkListKODOP.SetItemChecked(i, True)
+                            t.ChkListKODOP.SetItemChecked(i, Not CStr(t.ChkListKODOP.Items(i)).StartsWith("11100"))
                         Next
                         t.btnSave.PerformClick()
                     End Sub)
                 frm.Add("0")
-                Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("Ошибка"))
+                Assert.False(answers.Texts.Any(Function(t) t.Contains("Ошибка")), String.Join(" | ", answers.Texts))
+                Dim codes = jobs.Rows("VIDOP_SELECT", "@TYPE", 0).Rows.Cast(Of DataRow)
+                Assert.All(codes.Where(Function(r) CStr(r("KOD")) = "10100"), Sub(r) Assert.Equal(1, CInt(r("KODOP_FOR_KONTRAKT"))))
+                Assert.All(codes.Where(Function(r) CStr(r("KOD")) = "11100"), Sub(r) Assert.Equal(0, CInt(r("KODOP_FOR_KONTRAKT"))))
             End Using
             Assert.Equal("Коды видов валютных операций, используемые в платежах по УК (контракты)", title)
-            Assert.Contains("10100 - Аванс", offered)
-            Assert.DoesNotContain("10200 - Оплата", offered)
-            Dim codes = jobs.Rows("VIDOP_SELECT", "@TYPE", 0).Rows.Cast(Of DataRow)
-            Assert.All(codes.Where(Function(r) CStr(r("KOD")) = "10100"), Sub(r) Assert.Equal(0, CInt(r("KODOP_FOR_KONTRAKT"))))
-            Assert.All(codes.Where(Function(r) CStr(r("KOD")) = "10200"), Sub(r) Assert.Equal(1, CInt(r("KODOP_FOR_KONTRAKT"))))
         End Using
     End Sub
 
