@@ -192,6 +192,13 @@ Public Class SqlStore
                 Next
                 Save()
             End If
+            ' PR211_ARJ_DELETE: the 211-П queries packed into the archive deleted are free again (Frm211PR_ARJ_JOURNAL's question).
+            If name = "PR211_ARJ_DELETE" AndAlso passed.ContainsKey("ARJ_ID") AndAlso tables.ContainsKey("PR211") Then
+                For Each q In tables("PR211").Rows.Where(Function(x) Normal(Cell(x, "ARJ_ID")) = Normal(passed("ARJ_ID")))
+                    q("ARJ_ID") = DBNull.Value
+                Next
+                Save()
+            End If
             Dim key As String = Nothing
             If tableName <> "" Then keys.TryGetValue(tableName, key)
             ' A change whose line names its own key (a receipt finds its archive by file name) looks the row up by it.

@@ -664,6 +664,8 @@ Public Class Jobs14_FtsTests
         End Try
         Assert.Contains(named, inJournal)
         Assert.DoesNotContain(Rows(db.ConnectionString(), "PR211_ARJ_SELECT").Rows.Cast(Of DataRow), Function(r) r("ARJ_ID").ToString() = arjID)
+        ' The question said so: the query packed is free again.
+        Assert.Equal("", Rows(db.ConnectionString(), "PR211_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("ES_ID").ToString() = CStr(esId))("ARJ_ID").ToString())
     End Sub
 
     ' 14.16 172-У: Формирование архивных файлов: the signed message of a UK with a 172-У request (made in its card) is
