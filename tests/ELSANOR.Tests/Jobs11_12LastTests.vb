@@ -94,26 +94,55 @@ Public Class Jobs11_12LastTests
         Assert.Equal(listed.Count - 1, left.Count)
     End Sub
 
-    ' 14.18 172-У: «Приём квитанций о принятии (непринятии) ЭС»: the receipt of the folder is listed, taken, and marks
-    ' its own message (by the message's file name) accepted, with the receipt kept; the receipt moves into the dated
-    ' subfolder and the other message of the archive stays as it was.
+    ' 14.18 172-У: «Приём квитанций о принятии (непринятии) ЭС»: the archive of two messages made as 14.16 makes it, the
+    ' receipt of the folder is listed, taken, and marks its own message (by the message's file name) accepted, with the
+    ' receipt kept; the receipt moves into the dated subfolder and the other message of the archive stays as it was.
     <Fact>
     Public Sub GasMessageReceipts_MarkTheirMessageAccepted()
         ReadBCCASSET()
-        Dim fileId = CInt(Date.Now.Ticks Mod 100000) + 700000
         Dim tail = (Date.Now.Ticks Mod 9000 + 1000).ToString()
-        Dim es = "ON_GAS_" & tail & ".xml", other = "ON_GAS_" & tail & "_2.xml"
-        ' The client as its card (FrmRESIDENT) saves it and its two UK as the UK card (FrmUK_Contract) saves them; the
-        ' archive's two messages as the 172-У archive builder (Frm172U_ES_ARJ) records them.
+        Dim newFolder = Function(prefix As String) Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), prefix & Guid.NewGuid().ToString("N"))).FullName
+        Dim kaDir = newFolder("ka172_"), arjDir = newFolder("arj172_"), protocols = newFolder("prot_")
+        ' The client as its card (FrmRESIDENT) saves it, its two UK as the UK card (FrmUK_Contract) saves them with their
+        ' 172-У requests (FrmUK_Contract.12.vb:20), and their signed messages in the folder, named as 14.15 names them.
         Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@TELEX", "", "@TYPE", "U", "@PR_REZ", "R", "@NAMER", "ООО «ГАС»",
                             "@NAMER_S", "", "@INN", "", "@KSTR", "643", "@UID", BCCAS.Current.User.UID)
-        For Each m In {New With {.NPs = "24030001/1000/0000/1/1", .Size = 2048, .ND = es}, New With {.NPs = "24030002/1000/0000/1/1", .Size = 1024, .ND = other}}
+        Dim names As New List(Of String)
+        For Each m In {New With {.NPs = "2403" & tail & "/1000/0000/1/1", .Size = 2048}, New With {.NPs = "2404" & tail & "/1000/0000/1/1", .Size = 1024}}
             Dim uk = Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@NAMEB_OFORM", "АО «Банк»", "@D_PS", #3/1/2024#, "@N_PS", m.NPs, "@NAMER", "ООО «ГАС»")
-            Rows(db.ConnectionString(), "U172_ES_DETAILS_INSERT", "@FILE_ID", fileId, "@RESIDENT_ID", client, "@PS_ID", uk, "@N_PS", m.NPs,
-                 "@D_ES", #3/5/2024#, "@D_ES_LAST_WRITE", #3/5/2024#, "@SIZE_ES", m.Size, "@ND", m.ND, "@RC", 0)
+            Insert(db.ConnectionString(), "U172_INFO_INSERT", "@NPP", "@RESIDENT_ID", client, "@PS_ID", uk, "@INFO_DATE", Common.gBaseDate, "@INFO_RESULT", 1)
+            names.Add("VBK" & m.NPs.Replace("/", "_") & "_1000_0000.xml")
+            File.WriteAllText(Path.Combine(kaDir, names.Last()), "<TRANSPORT/>".PadRight(m.Size))
+            File.WriteAllText(Path.Combine(kaDir, names.Last() & "." & [GLOBAL].gExpUKEP), "signature")
         Next
-        Dim kvitDir = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "kvit172_" & Guid.NewGuid().ToString("N"))).FullName
-        Dim receipt = "FBK24030001_1000_0000_1_1_" & gBankRegNumber.Replace("/", "_") & tail
+        Dim es = names(0), other = names(1)
+        Dim before = Rows(db.ConnectionString(), "U172_ES_SELECT").Rows.Count
+        Dim arjMain = MainWindow()
+        Dim keptArj = {Common.gPathToES172U_ARJ, Common.gPathToES172U_KA_Secret, Common.gPathProtokol}
+        Common.gPathToES172U_ARJ = arjDir
+        Common.gPathToES172U_KA_Secret = kaDir
+        Common.gPathProtokol = protocols
+        Try
+            Using answers = New ModalAnswers().Answer(Of Frm172U_ES_ARJ)(
+                Sub(f)
+                    f.cmbFIO.Text = "Иванова"
+                    f.tbDOLGNOST.Text = "Экономист"
+                    f.tbTELEFON.Text = "100"
+                    f.btnMakeFile.PerformClick()
+                End Sub)
+                Run(arjMain, "mnu172U_ES_Arj_Click")
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathToES172U_ARJ = keptArj(0)
+            Common.gPathToES172U_KA_Secret = keptArj(1)
+            Common.gPathProtokol = keptArj(2)
+        End Try
+        Dim journal = Rows(db.ConnectionString(), "U172_ES_SELECT").Rows
+        Assert.Equal(before + 1, journal.Count)
+        Dim fileId = CInt(journal(journal.Count - 1)("FILE_ID"))
+        Dim kvitDir = newFolder("kvit172_")
+        Dim receipt = "FBK2403" & tail & "_1000_0000_1_1_" & gBankRegNumber.Replace("/", "_") & tail
         File.WriteAllText(Path.Combine(kvitDir, receipt), "<?xml version=""1.0"" encoding=""utf-8""?><KVIT><ES>" & es & "</ES><REZ_ES>ЭС принято</REZ_ES>" &
                           "<DATE_ES>05/03/2024</DATE_ES><TIME_ES>09:30:00</TIME_ES><DATE_KVIT>06/03/2024</DATE_KVIT><TIME_KVIT>11:15:00</TIME_KVIT>" &
                           "<SIZE_ES>2048</SIZE_ES><OPER>Петрова</OPER><TEL_OPER>200</TEL_OPER></KVIT>", New Text.UTF8Encoding(False))
