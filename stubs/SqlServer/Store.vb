@@ -137,6 +137,7 @@ Public Class SqlStore
             Dim details = F665Details(name, args)
             If details IsNot Nothing Then Return details
             If name = "CRP_LIST_CONFIRM_PLUS" OrElse name = "CRP_LIST_CONFIRM_MINUS" Then Return DocumentsBySide(name, args)
+            If name = "CRP_VBK_CONFIRM_138" AndAlso args.Any(Function(x) x.Name.Equals("PR_N_RAZDEL_VBK", StringComparison.OrdinalIgnoreCase) AndAlso Not TypeOf x.Value Is DBNull) Then Return DocumentsOfSubsection(name, args)
             If name = "VK_INFORMER_UPDATE" OrElse name = "VK_INFORMER_GET_UPDATE_RESULTS" Then Return InformerAnalysis(name, args)
             If name = "TUNER_PATH_SAVE" OrElse name = "TUNER_PATH_SAVE_ALL_BANKS" OrElse name = "TUNER_PATH_SELECT_BY_NAME" Then Return TunerPath(name, args)
             If name = "GRAFIC_FILES_LIST_CHANGE_TYPE_SAVE" OrElse name = "GRAFIC_FILES_CHANGE_TYPE_SAVE" Then Return ChangeTypeSave(name, args)
@@ -1307,6 +1308,16 @@ Public Class SqlStore
         Next
         Dim res As New CallResult()
         res.Sets.Add(rs)
+        Return res
+    End Function
+
+    ''' <summary>CRP_VBK_CONFIRM_138 with @PR_N_RAZDEL_VBK: the UK's PD of that subsection of the VBK's section III, as the PD
+    ''' card keeps it (PR_N_RAZDEL_VBK '2' for III.II; '1' or, from a card that does not ask, none for III.I).</summary>
+    Private Function DocumentsOfSubsection(name As String, args As List(Of SqlArg)) As CallResult
+        Dim asked = args.First(Function(x) x.Name.Equals("PR_N_RAZDEL_VBK", StringComparison.OrdinalIgnoreCase))
+        Dim res = [Call](name, args.Where(Function(x) x IsNot asked).ToList())
+        Dim kept = res.Sets(0).Columns.FindIndex(Function(c) c.Equals("PR_N_RAZDEL_VBK", StringComparison.OrdinalIgnoreCase))
+        res.Sets(0).Rows.RemoveAll(Function(r) If(kept < 0 OrElse TypeOf r(kept) Is DBNull OrElse TdsType.ToText(r(kept)).Trim() = "", "1", Normal(r(kept))) <> Normal(asked.Value))
         Return res
     End Function
 

@@ -124,4 +124,31 @@ Public Class Reports_TotalsTests
         Assert.Empty(part("Информация о ПД, увеличивающим обязательства резидента и уменьшающим обязательства нерезидента").Where(Function(l) l(0) = "840"))
     End Sub
 
+    ' 9.1 then 6.10: a PD of a UK entered through the PD card (no subsection III.II asked: III.I) and the UK's VBK viewed
+    ' from the UK list: its section III.I lists the PD, its section III.II does not.
+    <Fact>
+    Public Sub UkVbk_ListsTheUksDocumentsInTheirSubsection()
+        Dim shown As String, ps As Integer
+        ReadBCCASSET()
+        Using jobs As New DocumentJobs(db)
+            ps = jobs.RegisterUK()
+            jobs.AddDocument(ps, "ДТВБК-" & ps, "300")
+            Dim list = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+            Try
+                jobs.Answering(Sub() list.ViewVBK())
+                Dim viewer = DirectCast(GetType(FrmReportViewer).GetField("Viewer", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), Control)
+                shown = viewer.Controls(0).Text
+            Finally
+                For Each f In Application.OpenForms.OfType(Of FrmReportViewer)().ToList()
+                    f.Dispose()
+                Next
+            End Try
+            Assert.True(jobs.Messages.Count = 0, String.Join(" | ", jobs.Messages))
+        End Using
+        Dim part = Function(mark As String) String.Join(vbLf, shown.Substring(shown.IndexOf("--- " & mark & " ---", StringComparison.Ordinal)).Split({vbCrLf, vbLf}, StringSplitOptions.None).
+                                                   Skip(1).TakeWhile(Function(l) Not l.StartsWith("--- ")))
+        Assert.Contains("ДТВБК-" & ps, part("Раздел III.I"))
+        Assert.DoesNotContain("ДТВБК-" & ps, part("Раздел III.II"))
+    End Sub
+
 End Class
