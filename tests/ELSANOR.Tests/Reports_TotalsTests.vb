@@ -151,4 +151,43 @@ Public Class Reports_TotalsTests
         Assert.DoesNotContain("ДТВБК-" & ps, part("Раздел III.II"))
     End Sub
 
+    ' 6.4 then 6.10: a credit UK registered through its card, a tranche added in the card's tab of tranches and saved, and
+    ' the UK's VBK viewed from the UK list: its section 3.2 (tranches) lists the tranche.
+    <Fact>
+    Public Sub CreditUkVbk_ListsTheTranchesEnteredInTheCard()
+        Dim shown As String
+        ReadBCCASSET()
+        Using jobs As New DocumentJobs(db)
+            jobs.RegisterUK(credit:=True)
+            Dim list = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+            jobs.Driving(Of FrmUK_Credit)(Sub() list.Edit(),
+                Sub(card) Jobs06_UkMoreTests.OnCard(card, Sub()
+                                                             Jobs06_UkMoreTests.WhenOpen(Of FrmUK_Transh)(
+                                                                 Sub(t)
+                                                                     t.cmbVALK.Text = Jobs06_UkMoreTests.Field(card, "tbKVALK").Text
+                                                                     t.cmbKODP.SelectedIndex = 0
+                                                                     t.tbSUM_TR.Text = "512"
+                                                                     DocumentJobs.Handler(t, "btnSave_Click", t, EventArgs.Empty)
+                                                                 End Sub)
+                                                             DocumentJobs.Handler(card, "btnTranshAdd_Click", card, EventArgs.Empty)
+                                                             DocumentJobs.Handler(card, "btnSave_Click", card, EventArgs.Empty)
+                                                         End Sub), DialogResult.Yes)
+            Assert.Equal("Изменения внесены в базу данных.", jobs.Messages.Last())
+            jobs.Messages.Clear()
+            Try
+                jobs.Answering(Sub() list.ViewVBK())
+                Dim viewer = DirectCast(GetType(FrmReportViewer).GetField("Viewer", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), Control)
+                shown = viewer.Controls(0).Text
+            Finally
+                For Each f In Application.OpenForms.OfType(Of FrmReportViewer)().ToList()
+                    f.Dispose()
+                Next
+            End Try
+            Assert.True(jobs.Messages.Count = 0, String.Join(" | ", jobs.Messages))
+        End Using
+        Dim tranches = shown.Substring(shown.IndexOf("--- 3.2.", StringComparison.Ordinal)).Split({vbCrLf, vbLf}, StringSplitOptions.None).Skip(1).
+                           TakeWhile(Function(l) Not l.StartsWith("--- ")).ToList()
+        Assert.True(tranches.Any(Function(l) l.Contains("512")), shown)
+    End Sub
+
 End Class
