@@ -215,6 +215,8 @@ Public Class SqlStore
             Select Case verb
                 Case "SELECT", "SEL"
                     Dim rows = t.Rows.Where(Function(r) Matches(r, passed, t) AndAlso narrow(r)).ToList()
+                    ' ZAIM_SELECT: a credit UK's loans are those its card keeps (UK_ZAIM), besides a passport's (ZAIM).
+                    If name = "ZAIM_SELECT" AndAlso tables.ContainsKey("UK_ZAIM") Then rows.AddRange(tables("UK_ZAIM").Rows.Where(Function(r) Matches(r, passed, tables("UK_ZAIM")) AndAlso narrow(r)))
                     Dim cols As New List(Of String)
                     If info.Sets.Count > 0 Then cols.AddRange(info.Sets(0))
                     cols.AddRange(t.Columns.Where(Function(c) Not cols.Contains(c, StringComparer.OrdinalIgnoreCase)))
@@ -1909,6 +1911,7 @@ Public Class SqlStore
                 Return Lookup("OKSMT", "KOD", Value(r, "KODS"), "NAMES")
             Case "NAMEV"
                 Dim code = Value(r, "KVALK")
+                If TypeOf code Is DBNull AndAlso TypeOf Cell(r, "KODV") Is DBNull Then code = Cell(r, "VALK") ' a tranche's currency (UK_TRANSH)
                 Return Lookup("VALW", "KOD", If(TypeOf code Is DBNull, Cell(r, "KODV"), code), "NAMEV")
             Case "KODV_NAME"
                 Return Lookup("VALW", "KOD", Cell(r, "KODV"), "NAMEV")

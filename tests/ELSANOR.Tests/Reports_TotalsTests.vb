@@ -151,11 +151,11 @@ Public Class Reports_TotalsTests
         Assert.DoesNotContain("ДТВБК-" & ps, part("Раздел III.II"))
     End Sub
 
-    ' 6.4 then 6.10: a credit UK registered through its card, a tranche added in the card's tab of tranches and saved, and
-    ' the UK's VBK viewed from the UK list: its section 3.2 (tranches) lists the tranche.
+    ' 6.4 then 6.10: a credit UK registered through its card, a tranche, a repayment and a loan added in the card's tabs and
+    ' saved, and the UK's VBK viewed from the UK list: its sections 3.2 (tranches), 8.2 (repayments), 8.5 (loans) list them.
     <Fact>
     Public Sub CreditUkVbk_ListsTheTranchesEnteredInTheCard()
-        Dim shown As String
+        Dim shown As String, currency As String = Nothing
         ReadBCCASSET()
         Using jobs As New DocumentJobs(db)
             jobs.RegisterUK(credit:=True)
@@ -167,9 +167,26 @@ Public Class Reports_TotalsTests
                                                                      t.cmbVALK.Text = Jobs06_UkMoreTests.Field(card, "tbKVALK").Text
                                                                      t.cmbKODP.SelectedIndex = 0
                                                                      t.tbSUM_TR.Text = "512"
+                                                                     currency = t.cmbNameVALK.Text
                                                                      DocumentJobs.Handler(t, "btnSave_Click", t, EventArgs.Empty)
                                                                  End Sub)
                                                              DocumentJobs.Handler(card, "btnTranshAdd_Click", card, EventArgs.Empty)
+                                                             Jobs06_UkMoreTests.WhenOpen(Of FrmUK_GrafVozvr)(
+                                                                 Sub(g)
+                                                                     g.cmbVALK.Text = Jobs06_UkMoreTests.Field(card, "tbKVALK").Text
+                                                                     g.tbD_VOZV.Text = "01.06.2025"
+                                                                     g.tbSUM_VOZV.Text = "256"
+                                                                     DocumentJobs.Handler(g, "btnSave_Click", g, EventArgs.Empty)
+                                                                 End Sub)
+                                                             DocumentJobs.Handler(card, "btnGrafAdd_Click", card, EventArgs.Empty)
+                                                             CType(Jobs06_UkMoreTests.Field(card, "chkF2_R9_1_1"), CheckBox).Checked = True
+                                                             Jobs06_UkMoreTests.WhenOpen(Of FrmUK_Zaim)(
+                                                                 Sub(z)
+                                                                     z.cmbPartners.SelectedIndex = 0
+                                                                     z.tbSUMP.Text = "128"
+                                                                     DocumentJobs.Handler(z, "btnSave_Click", z, EventArgs.Empty)
+                                                                 End Sub)
+                                                             DocumentJobs.Handler(card, "btnZaimAdd_Click", card, EventArgs.Empty)
                                                              DocumentJobs.Handler(card, "btnSave_Click", card, EventArgs.Empty)
                                                          End Sub), DialogResult.Yes)
             Assert.Equal("Изменения внесены в базу данных.", jobs.Messages.Last())
@@ -185,9 +202,12 @@ Public Class Reports_TotalsTests
             End Try
             Assert.True(jobs.Messages.Count = 0, String.Join(" | ", jobs.Messages))
         End Using
-        Dim tranches = shown.Substring(shown.IndexOf("--- 3.2.", StringComparison.Ordinal)).Split({vbCrLf, vbLf}, StringSplitOptions.None).Skip(1).
-                           TakeWhile(Function(l) Not l.StartsWith("--- ")).ToList()
-        Assert.True(tranches.Any(Function(l) l.Contains("512")), shown)
+        Dim part = Function(mark As String) shown.Substring(shown.IndexOf("--- " & mark, StringComparison.Ordinal)).Split({vbCrLf, vbLf}, StringSplitOptions.None).Skip(1).
+                                                TakeWhile(Function(l) Not l.StartsWith("--- ")).ToList()
+        Assert.False(String.IsNullOrEmpty(currency))
+        Assert.True(part("3.2.").Any(Function(l) l.Contains("512") AndAlso l.Contains(currency)), shown)
+        Assert.True(part("8.2.").Any(Function(l) l.Contains("256")), shown)
+        Assert.True(part("8.5.").Any(Function(l) l.Contains("128")), shown)
     End Sub
 
 End Class
