@@ -138,6 +138,7 @@ Public Class SqlStore
             If details IsNot Nothing Then Return details
             If name = "OTCHET_OPLATA_2" Then Return PaymentsReport(args)
             If name = "CRP_LIST_CONFIRM_PLUS" OrElse name = "CRP_LIST_CONFIRM_MINUS" Then Return DocumentsBySide(name, args)
+            If name = "CRP_VBK_CONFIRM_138" AndAlso args.Any(Function(x) x.Name.Equals("PR_N_RAZDEL_VBK", StringComparison.OrdinalIgnoreCase) AndAlso Not TypeOf x.Value Is DBNull) Then Return DocumentsOfSubsection(name, args)
             If name = "VK_INFORMER_UPDATE" OrElse name = "VK_INFORMER_GET_UPDATE_RESULTS" Then Return InformerAnalysis(name, args)
             If name = "TUNER_PATH_SAVE" OrElse name = "TUNER_PATH_SAVE_ALL_BANKS" OrElse name = "TUNER_PATH_SELECT_BY_NAME" Then Return TunerPath(name, args)
             If name = "GRAFIC_FILES_LIST_CHANGE_TYPE_SAVE" OrElse name = "GRAFIC_FILES_CHANGE_TYPE_SAVE" Then Return ChangeTypeSave(name, args)
@@ -193,6 +194,13 @@ Public Class SqlStore
                 Next
                 Save()
             End If
+            ' PR211_ARJ_DELETE: the 211-П queries packed into the archive deleted are free again (Frm211PR_ARJ_JOURNAL's question).
+            If name = "PR211_ARJ_DELETE" AndAlso passed.ContainsKey("ARJ_ID") AndAlso tables.ContainsKey("PR211") Then
+                For Each q In tables("PR211").Rows.Where(Function(x) Normal(Cell(x, "ARJ_ID")) = Normal(passed("ARJ_ID")))
+                    q("ARJ_ID") = DBNull.Value
+                Next
+                Save()
+            End If
             Dim key As String = Nothing
             If tableName <> "" Then keys.TryGetValue(tableName, key)
             ' A change whose line names its own key (a receipt finds its archive by file name) looks the row up by it.
@@ -208,6 +216,8 @@ Public Class SqlStore
             Select Case verb
                 Case "SELECT", "SEL"
                     Dim rows = t.Rows.Where(Function(r) Matches(r, passed, t) AndAlso narrow(r)).ToList()
+                    ' ZAIM_SELECT: a credit UK's loans are those its card keeps (UK_ZAIM), besides a passport's (ZAIM).
+                    If name = "ZAIM_SELECT" AndAlso tables.ContainsKey("UK_ZAIM") Then rows.AddRange(tables("UK_ZAIM").Rows.Where(Function(r) Matches(r, passed, tables("UK_ZAIM")) AndAlso narrow(r)))
                     Dim cols As New List(Of String)
                     If info.Sets.Count > 0 Then cols.AddRange(info.Sets(0))
                     cols.AddRange(t.Columns.Where(Function(c) Not cols.Contains(c, StringComparer.OrdinalIgnoreCase)))
@@ -1304,6 +1314,16 @@ Public Class SqlStore
         Return res
     End Function
 
+    ''' <summary>CRP_VBK_CONFIRM_138 with @PR_N_RAZDEL_VBK: the UK's PD of that subsection of the VBK's section III, as the PD
+    ''' card keeps it (PR_N_RAZDEL_VBK '2' for III.II; '1' or, from a card that does not ask, none for III.I).</summary>
+    Private Function DocumentsOfSubsection(name As String, args As List(Of SqlArg)) As CallResult
+        Dim asked = args.First(Function(x) x.Name.Equals("PR_N_RAZDEL_VBK", StringComparison.OrdinalIgnoreCase))
+        Dim res = [Call](name, args.Where(Function(x) x IsNot asked).ToList())
+        Dim kept = res.Sets(0).Columns.FindIndex(Function(c) c.Equals("PR_N_RAZDEL_VBK", StringComparison.OrdinalIgnoreCase))
+        res.Sets(0).Rows.RemoveAll(Function(r) If(kept < 0 OrElse TypeOf r(kept) Is DBNull OrElse TdsType.ToText(r(kept)).Trim() = "", "1", Normal(r(kept))) <> Normal(asked.Value))
+        Return res
+    End Function
+
     ''' <summary>CRP_LIST_CONFIRM_PLUS / _MINUS, the UK report's PD lists: the UK's PD (as CRP_VBK_CONFIRM lists them) whose sign of
     ''' delivery PRIZ_POST is, as the PD card names it, the non-resident's performance (3, 4: the resident's obligations grow) /
     ''' the resident's (1, 2: the non-resident's grow).</summary>
@@ -2076,6 +2096,7 @@ Public Class SqlStore
                 Return Lookup("OKSMT", "KOD", Value(r, "KODS"), "NAMES")
             Case "NAMEV"
                 Dim code = Value(r, "KVALK")
+                If TypeOf code Is DBNull AndAlso TypeOf Cell(r, "KODV") Is DBNull Then code = Cell(r, "VALK") ' a tranche's currency (UK_TRANSH)
                 Return Lookup("VALW", "KOD", If(TypeOf code Is DBNull, Cell(r, "KODV"), code), "NAMEV")
             Case "KODV_NAME"
                 Return Lookup("VALW", "KOD", Cell(r, "KODV"), "NAMEV")

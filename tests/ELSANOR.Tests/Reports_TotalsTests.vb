@@ -165,4 +165,90 @@ Public Class Reports_TotalsTests
         Assert.Empty(part("Информация о ПД, увеличивающим обязательства резидента и уменьшающим обязательства нерезидента").Where(Function(l) l(0) = "840"))
     End Sub
 
+    ' 9.1 then 6.10: a PD of a UK entered through the PD card (no subsection III.II asked: III.I) and the UK's VBK viewed
+    ' from the UK list: its section III.I lists the PD, its section III.II does not.
+    <Fact>
+    Public Sub UkVbk_ListsTheUksDocumentsInTheirSubsection()
+        Dim shown As String, ps As Integer
+        ReadBCCASSET()
+        Using jobs As New DocumentJobs(db)
+            ps = jobs.RegisterUK()
+            jobs.AddDocument(ps, "ДТВБК-" & ps, "300")
+            Dim list = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+            Try
+                jobs.Answering(Sub() list.ViewVBK())
+                Dim viewer = DirectCast(GetType(FrmReportViewer).GetField("Viewer", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), Control)
+                shown = viewer.Controls(0).Text
+            Finally
+                For Each f In Application.OpenForms.OfType(Of FrmReportViewer)().ToList()
+                    f.Dispose()
+                Next
+            End Try
+            Assert.True(jobs.Messages.Count = 0, String.Join(" | ", jobs.Messages))
+        End Using
+        Dim part = Function(mark As String) String.Join(vbLf, shown.Substring(shown.IndexOf("--- " & mark & " ---", StringComparison.Ordinal)).Split({vbCrLf, vbLf}, StringSplitOptions.None).
+                                                   Skip(1).TakeWhile(Function(l) Not l.StartsWith("--- ")))
+        Assert.Contains("ДТВБК-" & ps, part("Раздел III.I"))
+        Assert.DoesNotContain("ДТВБК-" & ps, part("Раздел III.II"))
+    End Sub
+
+    ' 6.4 then 6.10: a credit UK registered through its card, a tranche, a repayment and a loan added in the card's tabs and
+    ' saved, and the UK's VBK viewed from the UK list: its sections 3.2 (tranches), 8.2 (repayments), 8.5 (loans) list them.
+    <Fact>
+    Public Sub CreditUkVbk_ListsTheTranchesEnteredInTheCard()
+        Dim shown As String, currency As String = Nothing
+        ReadBCCASSET()
+        Using jobs As New DocumentJobs(db)
+            jobs.RegisterUK(credit:=True)
+            Dim list = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+            jobs.Driving(Of FrmUK_Credit)(Sub() list.Edit(),
+                Sub(card) Jobs06_UkMoreTests.OnCard(card, Sub()
+                                                             Jobs06_UkMoreTests.WhenOpen(Of FrmUK_Transh)(
+                                                                 Sub(t)
+                                                                     t.cmbVALK.Text = Jobs06_UkMoreTests.Field(card, "tbKVALK").Text
+                                                                     t.cmbKODP.SelectedIndex = 0
+                                                                     t.tbSUM_TR.Text = "512"
+                                                                     currency = t.cmbNameVALK.Text
+                                                                     DocumentJobs.Handler(t, "btnSave_Click", t, EventArgs.Empty)
+                                                                 End Sub)
+                                                             DocumentJobs.Handler(card, "btnTranshAdd_Click", card, EventArgs.Empty)
+                                                             Jobs06_UkMoreTests.WhenOpen(Of FrmUK_GrafVozvr)(
+                                                                 Sub(g)
+                                                                     g.cmbVALK.Text = Jobs06_UkMoreTests.Field(card, "tbKVALK").Text
+                                                                     g.tbD_VOZV.Text = "01.06.2025"
+                                                                     g.tbSUM_VOZV.Text = "256"
+                                                                     DocumentJobs.Handler(g, "btnSave_Click", g, EventArgs.Empty)
+                                                                 End Sub)
+                                                             DocumentJobs.Handler(card, "btnGrafAdd_Click", card, EventArgs.Empty)
+                                                             CType(Jobs06_UkMoreTests.Field(card, "chkF2_R9_1_1"), CheckBox).Checked = True
+                                                             Jobs06_UkMoreTests.WhenOpen(Of FrmUK_Zaim)(
+                                                                 Sub(z)
+                                                                     z.cmbPartners.SelectedIndex = 0
+                                                                     z.tbSUMP.Text = "128"
+                                                                     DocumentJobs.Handler(z, "btnSave_Click", z, EventArgs.Empty)
+                                                                 End Sub)
+                                                             DocumentJobs.Handler(card, "btnZaimAdd_Click", card, EventArgs.Empty)
+                                                             DocumentJobs.Handler(card, "btnSave_Click", card, EventArgs.Empty)
+                                                         End Sub), DialogResult.Yes)
+            Assert.Equal("Изменения внесены в базу данных.", jobs.Messages.Last())
+            jobs.Messages.Clear()
+            Try
+                jobs.Answering(Sub() list.ViewVBK())
+                Dim viewer = DirectCast(GetType(FrmReportViewer).GetField("Viewer", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), Control)
+                shown = viewer.Controls(0).Text
+            Finally
+                For Each f In Application.OpenForms.OfType(Of FrmReportViewer)().ToList()
+                    f.Dispose()
+                Next
+            End Try
+            Assert.True(jobs.Messages.Count = 0, String.Join(" | ", jobs.Messages))
+        End Using
+        Dim part = Function(mark As String) shown.Substring(shown.IndexOf("--- " & mark, StringComparison.Ordinal)).Split({vbCrLf, vbLf}, StringSplitOptions.None).Skip(1).
+                                                TakeWhile(Function(l) Not l.StartsWith("--- ")).ToList()
+        Assert.False(String.IsNullOrEmpty(currency))
+        Assert.True(part("3.2.").Any(Function(l) l.Contains("512") AndAlso l.Contains(currency)), shown)
+        Assert.True(part("8.2.").Any(Function(l) l.Contains("256")), shown)
+        Assert.True(part("8.5.").Any(Function(l) l.Contains("128")), shown)
+    End Sub
+
 End Class
