@@ -115,6 +115,8 @@ Public Class Mono_FormsTests
     <Fact>
     Public Sub EmptyJournals_OpenWithoutError()
         ReadBCCASSET()
+        ' An archive header as the 172-У archive builder (Frm172U_ES_ARJ) records it, but without its messages: the builder
+        ' never makes an archive with none, and the empty details list is what is checked here.
         Dim archive = Insert(db.ConnectionString(), "U172_ES_INSERT", "@FILE_ID", "@ARJFILENAME", "UFTS_" & Guid.NewGuid().ToString("N").Substring(0, 6) & ".arj",
                              "@NUM_F", 9, "@DATE_F", #3/9/2024#, "@DATE_O", #3/9/2024#, "@PR_KVITOK", "0")
         Dim listed As New List(Of Integer), texts As List(Of String)
