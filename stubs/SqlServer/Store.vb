@@ -130,6 +130,7 @@ Public Class SqlStore
             If name = "F664_4_CALC_R1" Then FixedReport(args) : PeriodSectionI(args, True)
             ' A VBK logged as sent to the Bank of Russia is stamped with the time it was logged.
             If name = "SEND_LOG_VBK_4212U_INSERT" AndAlso Not args.Any(Function(a) a.Name.Equals("D_SEND", StringComparison.OrdinalIgnoreCase)) Then args.Add(New SqlArg With {.Name = "D_SEND", .Value = Now})
+            If name.StartsWith("XML_VBK_") AndAlso Not name.StartsWith("XML_VBK_ZAPROS") AndAlso (name.EndsWith("_INSERT") OrElse name = "XML_VBK_UPDATE") Then VbkSections(name, args)
             Dim formed = FormedReport(name, args)
             If formed IsNot Nothing Then Return formed
             Dim totals = ListTotals(name, args)
@@ -1048,6 +1049,45 @@ Public Class SqlStore
         Next
         Return res
     End Function
+
+    ''' <summary>XML_VBK_INSERT, XML_VBK_UPDATE and the sections' inserts (XML_VBK_IN_PART_INSERT, ...) as the loader sends
+    ''' them without the pre-load (FrmXmlDoc_PsLoad, «Загрузить» with Ctrl held) and the review forms send them back: a
+    ''' value named for both forms (@F1_D111___F2_D119) is kept under the name of the VBK's own (F1 a contract, F2 a
+    ''' credit), the resident's numbers also under the names the list and review read; a new VBK is stamped as LoadVbk
+    ''' stamps one (loaded now, of 181-И from @VER_REPTYPE 4512-У on, a credit where F2 values are passed); its contract
+    ''' and the closing date and basis of its last registration record are kept on its row, as LoadVbk keeps them.</summary>
+    Private Sub VbkSections(name As String, args As List(Of SqlArg))
+        Dim arg = Function(n As String) args.FirstOrDefault(Function(a) a.Name.Equals(n, StringComparison.OrdinalIgnoreCase))
+        Dim value = Function(n As String) If(arg(n) Is Nothing, DBNull.Value, arg(n).Value)
+        Dim t As Table = Nothing
+        tables.TryGetValue("XML_VBK", t)
+        Dim vbk = If(t Is Nothing OrElse name = "XML_VBK_INSERT", Nothing, t.Rows.FirstOrDefault(Function(r) Normal(Cell(r, "XML_VBK_ID")) = Normal(value("XML_VBK_ID"))))
+        Dim form = If(If(vbk Is Nothing, args.Any(Function(a) a.Name.StartsWith("F2_")), Normal(Cell(vbk, "IS_CONTRACT")) = "0"), "F2_", "F1_")
+        For Each a In args.Where(Function(x) Not x.IsOutput).ToList()
+            Dim own = a.Name.Split({"___"}, StringSplitOptions.None).FirstOrDefault(Function(n) n.StartsWith(form) OrElse Not (n.StartsWith("F1_") OrElse n.StartsWith("F2_")))
+            If own IsNot Nothing Then a.Name = If(own.StartsWith(form), own.Substring(3), own)
+            Dim copy = Array.IndexOf({"REGNUM", "REGDATE", "INN", "KPP"}, a.Name.ToUpperInvariant())
+            If (name = "XML_VBK_INSERT" OrElse name = "XML_VBK_UPDATE") AndAlso copy >= 0 Then args.Add(New SqlArg With {.Name = {"REG_NUM", "REG_DATE", "INN_INN", "INN_KPP"}(copy), .Value = a.Value})
+        Next
+        If name = "XML_VBK_INSERT" Then
+            Dim version As Integer
+            Integer.TryParse(Normal(value("VER_REPTYPE")), version)
+            args.AddRange({New SqlArg With {.Name = "DATE_LOAD", .Value = Now}, New SqlArg With {.Name = "ACT", .Value = If(version >= 8, "181-И", "138-И")},
+                           New SqlArg With {.Name = "IS_CONTRACT", .Value = If(form = "F1_", 1, 0)}})
+        End If
+        If vbk Is Nothing Then Return
+        Dim keep = Sub(c As String, v As Object)
+                       vbk(c) = v
+                       AddColumn(t, c)
+                   End Sub
+        If name = "XML_VBK_DOGOVOR_INSERT" Then
+            For Each a In args.Where(Function(x) Text.RegularExpressions.Regex.IsMatch(x.Name, "^D1\d\d$")).ToList()
+                keep(a.Name, a.Value)
+            Next
+        ElseIf name = "XML_VBK_PS_PEREVOD_INSERT" Then
+            keep("D_CLOSE", XmlDay(value(If(form = "F1_", "D113", "D121")))) : keep("O_CLOSE", value(If(form = "F1_", "D114", "D122")))
+        End If
+    End Sub
 
     ''' <summary>XML_VBK_MOVE_SELECT: the pre-loaded VBK @XML_VBK_ID as the acceptance form reads it: its UK and its resident,
     ''' the last registration record (deregistration date and basis, the date it was taken), the kind of resident from

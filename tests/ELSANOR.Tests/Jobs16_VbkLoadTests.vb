@@ -1,0 +1,74 @@
+' Group 16 of notes/jobs.md: the electronic VBK loaded without the transaction mode («Загрузить» with Ctrl held,
+' FrmXmlDoc_PsLoad.LoadOne(False)): the readers send XML_VBK_INSERT and each section's insert themselves.
+
+<Collection("Database")>
+Public Class Jobs16_VbkLoadTests
+    Private ReadOnly db As DatabaseFixture
+
+    Public Sub New(db As DatabaseFixture)
+        Me.db = db
+    End Sub
+
+    ' 16.11/16.12 A contract's VBK (181-И) loaded section by section is listed as loaded now under its act, and
+    ' «Просмотр ВБК и принятие» opens it with its resident, contract and registration record.
+    <Fact>
+    Public Sub LoadVbkWithoutTransaction_IsListedAndReviewed()
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "vbkctrl_" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        Dim nPS = "2602" & New Random().Next(1000, 9999) & "/2222/0000/1/1"
+        Dim file = IO.Path.Combine(folder, "VBK" & nPS.Replace("/", "_") & "_2222_0000.xml")
+        Dim xml = <TRANSPORT verspo="АСВК">
+                      <THEADER date="05/12/2026" time="10:15:00" regn="2222/0000"><RepType>vbk_ei7</RepType><Bank>ПАО «Банк»</Bank>
+                          <Pasport><%= nPS %></Pasport><Date>02/02/2026</Date></THEADER>
+                      <TBODY><R1>
+                          <Resident>ООО «Экспорт»</Resident><RegNum>1027700000001</RegNum><RegDate>15/05/2010</RegDate><Inn>7701234567/770101001</Inn>
+                          <Subject/><Rajon/><Gorod/><NPunkt/><Ulica/><Dom/><Korpus/><Ofis/><Pasport0/><Prk95/><PeriodPl/><KBPr1/><KBDate1/>
+                          <Table1><Rec RecID="1"><D101>Siemens AG</D101><D102>ГЕРМАНИЯ</D102><D103>276</D103></Rec></Table1>
+                          <Table2><Rec RecID="1"><D104>K-16</D104><D105>20/01/2026</D105><D106></D106><D107>978</D107><D108>1500.50</D108><D109>31/12/2026</D109></Rec></Table2>
+                          <Table3><Rec RecID="1"><D110>1</D110><D111>2222/0000</D111><D112>02/02/2026</D112><D113>01/12/2026</D113><D114>6.1.1</D114></Rec></Table3>
+                          <Table4/><Razdel8/></R1><R2><Table6/></R2><R3><Table7/></R3><R4><Table8/><Table9/></R4><R5><Table10/></R5></TBODY>
+                  </TRANSPORT>
+        IO.File.WriteAllText(file, "<?xml version=""1.0"" encoding=""windows-1251""?>" & vbCrLf & xml.ToString(), Text.Encoding.GetEncoding(1251))
+        ' An earlier VBK pre-loaded, so the list does not open the loading dialog itself.
+        Insert(db.ConnectionString(), "XML_VBK_LOAD_VBK_CONTRACT_181_R4_R3_R2_R1_EI", "@XML_VBK_ID", "@XML_VBK", xml.ToString().Replace(nPS, "26020003/2222/0000/1/1"),
+               "@FILENAME", "VBK26020003_2222_0000_1_1.xml", "@FILESIZE", 1)
+        Dim listed As DataGridViewRow = Nothing, loaded As Object = Nothing
+        Dim seen As New List(Of String)
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmXmlDoc_PsLoad)(
+                    Sub(f)
+                        f.fileDialog.FileName = file
+                        Run(f, "FillVBK")
+                        ' «Загрузить» with Ctrl held: bLoad_Click calls LoadOne with the transaction mode off.
+                        Run(f, "LoadOne", False)
+                    End Sub)
+                answers.Answer(Of FrmXmlDoc_ListView)(
+                    Sub(f)
+                        Run(f, "bAdd_Click")
+                        listed = f.gridVBK.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("PASPORT").Value) = nPS)
+                        loaded = listed.Cells("DATE_LOAD").Value
+                        seen.AddRange({"ACT", "O_CLOSE", "REG_NUM"}.Select(Function(c) listed.Cells(c).Value.ToString()))
+                        f.gridVBK.SetCurrentRow(listed.Index)
+                        Run(f, "bAccept_Click")
+                    End Sub)
+                ' The review starts the acceptance itself; the acceptance is left unanswered, the review read and ended.
+                answers.Answer(Of FrmXmlDoc_Move)(Sub(m) Return)
+                answers.Answer(Of FrmXmlDoc_UKContract)(
+                    Sub(f)
+                        seen.AddRange({f.tbRegNum.Text, f.tbInn.Text, f.tbKpp.Text, f.tbD104.Text, f.gvPS_PEREVOD.Item("D114", 0).Value.ToString()})
+                        f.DialogResult = DialogResult.Cancel
+                    End Sub)
+                Run(main, "mnuAcceptUKLoad_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Предварительная загрузка ВБК успешно выполнена."))
+                Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("Ошибка"))
+            End Using
+        Finally
+            CloseMainWindow()
+            IO.Directory.Delete(folder, True)
+        End Try
+        Assert.Equal(Now.Date, CDate(loaded).Date)
+        Assert.Equal({"181-И", "6.1.1", "1027700000001", "1027700000001", "7701234567", "770101001", "K-16", "6.1.1"}, seen.ToArray())
+    End Sub
+End Class
