@@ -130,7 +130,7 @@ Public Class SqlStore
             If name = "F664_4_CALC_R1" Then FixedReport(args) : PeriodSectionI(args, True)
             ' A VBK logged as sent to the Bank of Russia is stamped with the time it was logged.
             If name = "SEND_LOG_VBK_4212U_INSERT" AndAlso Not args.Any(Function(a) a.Name.Equals("D_SEND", StringComparison.OrdinalIgnoreCase)) Then args.Add(New SqlArg With {.Name = "D_SEND", .Value = Now})
-            If name.StartsWith("XML_VBK_") AndAlso Not name.StartsWith("XML_VBK_ZAPROS") AndAlso (name.EndsWith("_INSERT") OrElse name = "XML_VBK_UPDATE") Then VbkSections(name, args)
+            If name.StartsWith("XML_VBK_") AndAlso Not name.StartsWith("XML_VBK_ZAPROS") AndAlso (name.EndsWith("_INSERT") OrElse name = "XML_VBK_UPDATE") Then name = VbkSections(name, args)
             Dim formed = FormedReport(name, args)
             If formed IsNot Nothing Then Return formed
             Dim totals = ListTotals(name, args)
@@ -1056,7 +1056,7 @@ Public Class SqlStore
     ''' credit), the resident's numbers also under the names the list and review read; a new VBK is stamped as LoadVbk
     ''' stamps one (loaded now, of 181-И from @VER_REPTYPE 4512-У on, a credit where F2 values are passed); its contract
     ''' and the closing date and basis of its last registration record are kept on its row, as LoadVbk keeps them.</summary>
-    Private Sub VbkSections(name As String, args As List(Of SqlArg))
+    Private Function VbkSections(name As String, args As List(Of SqlArg)) As String
         Dim arg = Function(n As String) args.FirstOrDefault(Function(a) a.Name.Equals(n, StringComparison.OrdinalIgnoreCase))
         Dim value = Function(n As String) If(arg(n) Is Nothing, DBNull.Value, arg(n).Value)
         Dim t As Table = Nothing
@@ -1066,8 +1066,13 @@ Public Class SqlStore
         For Each a In args.Where(Function(x) Not x.IsOutput).ToList()
             Dim own = a.Name.Split({"___"}, StringSplitOptions.None).FirstOrDefault(Function(n) n.StartsWith(form) OrElse Not (n.StartsWith("F1_") OrElse n.StartsWith("F2_")))
             If own IsNot Nothing Then a.Name = If(own.StartsWith(form), own.Substring(3), own)
-            Dim copy = Array.IndexOf({"REGNUM", "REGDATE", "INN", "KPP"}, a.Name.ToUpperInvariant())
-            If (name = "XML_VBK_INSERT" OrElse name = "XML_VBK_UPDATE") AndAlso copy >= 0 Then args.Add(New SqlArg With {.Name = {"REG_NUM", "REG_DATE", "INN_INN", "INN_KPP"}(copy), .Value = a.Value})
+            ' A value named for both subsections III.I and III.II (@D301_D341) by the subsection's @N_RAZDEL_VBK.
+            Dim pair = Text.RegularExpressions.Regex.Match(a.Name, "^(D\d+)_(D\d+)$")
+            If pair.Success Then a.Name = pair.Groups(If(Normal(value("N_RAZDEL_VBK")) = "2", 2, 1)).Value
+        Next
+        For Each twin In {"XML_VBK_INSERT REGNUM REG_NUM", "XML_VBK_INSERT REGDATE REG_DATE", "XML_VBK_INSERT INN INN_INN", "XML_VBK_INSERT KPP INN_KPP",
+                          "XML_VBK_INSERT PERIOD_PL_181 PERIOD_PL_CODE"}.Select(Function(c) c.Split(" "c))
+            If (name = twin(0) OrElse name = "XML_VBK_UPDATE" AndAlso twin(0) = "XML_VBK_INSERT") AndAlso arg(twin(1)) IsNot Nothing Then args.Add(New SqlArg With {.Name = twin(2), .Value = arg(twin(1)).Value})
         Next
         If name = "XML_VBK_INSERT" Then
             Dim version As Integer
@@ -1075,7 +1080,7 @@ Public Class SqlStore
             args.AddRange({New SqlArg With {.Name = "DATE_LOAD", .Value = Now}, New SqlArg With {.Name = "ACT", .Value = If(version >= 8, "181-И", "138-И")},
                            New SqlArg With {.Name = "IS_CONTRACT", .Value = If(form = "F1_", 1, 0)}})
         End If
-        If vbk Is Nothing Then Return
+        If vbk Is Nothing Then Return name
         Dim keep = Sub(c As String, v As Object)
                        vbk(c) = v
                        AddColumn(t, c)
@@ -1087,7 +1092,11 @@ Public Class SqlStore
         ElseIf name = "XML_VBK_PS_PEREVOD_INSERT" Then
             keep("D_CLOSE", XmlDay(value(If(form = "F1_", "D113", "D121")))) : keep("O_CLOSE", value(If(form = "F1_", "D114", "D122")))
         End If
-    End Sub
+        ' Subsection III.II and section V (a contract's, XML_VBK_RV; a credit's, XML_VBK_RIV) have tables of their own.
+        If name = "XML_VBK_SPR_CONFIRM_INSERT" AndAlso Normal(value("N_RAZDEL_VBK")) = "2" Then Return "XML_VBK_SPR_CONFIRM2_INSERT"
+        If name = "XML_VBK_F1_RV_F2_RIV_INSERT" Then Return If(form = "F1_", "XML_VBK_RV_INSERT", "XML_VBK_RIV_INSERT")
+        Return name
+    End Function
 
     ''' <summary>XML_VBK_MOVE_SELECT: the pre-loaded VBK @XML_VBK_ID as the acceptance form reads it: its UK and its resident,
     ''' the last registration record (deregistration date and basis, the date it was taken), the kind of resident from

@@ -10,7 +10,8 @@ Public Class Jobs16_VbkLoadTests
     End Sub
 
     ' 16.11/16.12 A contract's VBK (181-И) loaded section by section is listed as loaded now under its act, and
-    ' «Просмотр ВБК и принятие» opens it with its resident, contract and registration record.
+    ' «Просмотр ВБК и принятие» opens it with its resident, contract, registration record, third party, payment
+    ' period, documents of subsections III.I and III.II and section V.
     <Fact>
     Public Sub LoadVbkWithoutTransaction_IsListedAndReviewed()
         Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "vbkctrl_" & Guid.NewGuid().ToString("N"))
@@ -22,11 +23,16 @@ Public Class Jobs16_VbkLoadTests
                           <Pasport><%= nPS %></Pasport><Date>02/02/2026</Date></THEADER>
                       <TBODY><R1>
                           <Resident>ООО «Экспорт»</Resident><RegNum>1027700000001</RegNum><RegDate>15/05/2010</RegDate><Inn>7701234567/770101001</Inn>
-                          <Subject/><Rajon/><Gorod/><NPunkt/><Ulica/><Dom/><Korpus/><Ofis/><Pasport0/><Prk95/><PeriodPl/><KBPr1/><KBDate1/>
+                          <Subject/><Rajon/><Gorod/><NPunkt/><Ulica/><Dom/><Korpus/><Ofis/><Pasport0/><Prk95/><PeriodPl>3</PeriodPl><KBPr1/><KBDate1/>
                           <Table1><Rec RecID="1"><D101>Siemens AG</D101><D102>ГЕРМАНИЯ</D102><D103>276</D103></Rec></Table1>
                           <Table2><Rec RecID="1"><D104>K-16</D104><D105>20/01/2026</D105><D106></D106><D107>978</D107><D108>1500.50</D108><D109>31/12/2026</D109></Rec></Table2>
                           <Table3><Rec RecID="1"><D110>1</D110><D111>2222/0000</D111><D112>02/02/2026</D112><D113>01/12/2026</D113><D114>6.1.1</D114></Rec></Table3>
-                          <Table4/><Razdel8/></R1><R2><Table6/></R2><R3><Table7/></R3><R4><Table8/><Table9/></R4><R5><Table10/></R5></TBODY>
+                          <Table4/><Razdel8/><Razdel9><Rec RecID="1"><D120>ООО «Плательщик»</D120><D121>7709876543</D121><D122>643</D122></Rec></Razdel9></R1><R2><Table6/></R2>
+                          <R3><Table7><Rec RecID="1" regn0="2222/0000" date="10/03/2026"><D301>1</D301><D302>ДТ-1</D302><D303>01/03/2026</D303><D304>01_3</D304><D305>978</D305>
+                              <D306>100.00</D306><D307/><D308/><D309/><D310/><D311/><D312/><D398/></Rec></Table7>
+                              <Table71><Rec RecID="1" regn0="2222/0000" date="10/03/2026"><D341>2</D341><D342>ДТ-2</D342><D343>02/03/2026</D343><D344>01_3</D344><D345>978</D345>
+                              <D346>200.00</D346><D347/><D348/><D349/><D350/><D351/><D352/><D397/></Rec></Table71></R3><R4><Table8/><Table9/></R4>
+                          <R5><Table10><Rec RecID="1" regn0="2222/0000" date="01/12/2026"><D501>978</D501><D502>1500.50</D502><D503>300.00</D503><D504/><D505/><D506/><D507/><D508/><D509/></Rec></Table10></R5></TBODY>
                   </TRANSPORT>
         IO.File.WriteAllText(file, "<?xml version=""1.0"" encoding=""windows-1251""?>" & vbCrLf & xml.ToString(), Text.Encoding.GetEncoding(1251))
         ' An earlier VBK pre-loaded, so the list does not open the loading dialog itself.
@@ -57,7 +63,12 @@ Public Class Jobs16_VbkLoadTests
                 answers.Answer(Of FrmXmlDoc_Move)(Sub(m) Return)
                 answers.Answer(Of FrmXmlDoc_UKContract)(
                     Sub(f)
-                        seen.AddRange({f.tbRegNum.Text, f.tbInn.Text, f.tbKpp.Text, f.tbD104.Text, f.gvPS_PEREVOD.Item("D114", 0).Value.ToString()})
+                        Dim first = Function(g As DataGridView, c As String) If(g.RowCount = 0, "", Convert.ToString(g.Item(c, 0).Value))
+                        seen.AddRange({f.tbRegNum.Text, f.tbInn.Text, f.tbKpp.Text, f.tbD104.Text, first(f.gvPS_PEREVOD, "D114"), f.tbPeriodPl.Text,
+                                      first(f.gvThirdParty, "XML_VBK_PS_THIRD_PARTY_NAME"), first(f.gvPD_III_I, "D302"),
+                                      first(f.gvPD_III_II, "D342"), first(f.gvSALDO, "D503")})
+                        ' The counterparties' editor numbers a new one after the greatest of their ids.
+                        Assert.All(f.gvIN_PART.Rows.Cast(Of DataGridViewRow), Sub(r) Integer.Parse(r.Cells("XML_VBK_IN_PART_ID").Value.ToString()))
                         f.DialogResult = DialogResult.Cancel
                     End Sub)
                 Run(main, "mnuAcceptUKLoad_Click")
@@ -69,6 +80,6 @@ Public Class Jobs16_VbkLoadTests
             IO.Directory.Delete(folder, True)
         End Try
         Assert.Equal(Now.Date, CDate(loaded).Date)
-        Assert.Equal({"181-И", "6.1.1", "1027700000001", "1027700000001", "7701234567", "770101001", "K-16", "6.1.1"}, seen.ToArray())
+        Assert.Equal({"181-И", "6.1.1", "1027700000001", "1027700000001", "7701234567", "770101001", "K-16", "6.1.1", "3", "ООО «Плательщик»", "ДТ-1", "ДТ-2", "300.00"}, seen.ToArray())
     End Sub
 End Class
