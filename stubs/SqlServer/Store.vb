@@ -1938,7 +1938,8 @@ Public Class SqlStore
     ''' registered on it), a certificate, a correction, 0 those without; @FLAG_OTHER_DOCUMENT the payments identified on
     ''' another document (N_KONTR, D_KONTR); @FLAG_DIRECTION 1 the credits (directions 1, 7, 8), -1 the debits (2, 9, 0);
     ''' @FLAG_STATUS 1 the UK on register (no D_CLOSE), 0 those taken off; UK_SELECT_181 @TYPE 1 contracts, 2 credit
-    ''' agreements; the advanced payment filter's X_BEG..X_END ranges (the payment report's X_S..X_PO), X_LIST lists "A#B" (currencies by their first three
+    ''' agreements, @FLAG_ACCEPT 1 the UK accepted from another bank; the lists' @VID_KONTR a list of kinds; VIDOP_SELECT
+    ''' @TYPE the operation codes for contracts (1) or credit agreements (2); the advanced payment filter's X_BEG..X_END ranges (the payment report's X_S..X_PO), X_LIST lists "A#B" (currencies by their first three
     ''' characters), @FLAG_PRIZ_OUT 1 set, 2 not set, @TYPE_SCHET_ID the account's type, @NAMEP a part of the counterparty's
     ''' name; PS_SELECT_FOR_PEREOF (16.2) leaves out the UK that already hold a change (UK_MOD) of @D_PS_MOD on the basis
     ''' @PRIZ_PEREOF (the change about to be made, no columns of the UK), or of any basis from @FILTR_D_BEG to @FILTR_D_END.</summary>
@@ -1980,9 +1981,30 @@ Public Class SqlStore
         Dim other = take("FLAG_OTHER_DOCUMENT"), direction = take("FLAG_DIRECTION")
         If other IsNot Nothing Then rules.Add(Function(r) (has(r, "N_KONTR") OrElse has(r, "D_KONTR")) = (other <> "0"))
         If direction IsNot Nothing Then rules.Add(Function(r) If(direction = "1", {"1", "7", "8"}, {"2", "9", "0"}).Contains(Normal(Cell(r, "DIRECTION"))))
+        ' The lists of contracts, payments and PD send the kinds their «код вида» menus name as one string of digits
+        ' ("12349", "56", "1"): the rows whose contract (UK) is of one of those kinds.
+        If name = "DOGOVOR_SELECT_LAST_NPP" OrElse name = "OPLATA_SELECT_181" OrElse name = "SPR_CONFIRM_SELECT_PD_181I" Then
+            Dim kinds = take("VID_KONTR")
+            If kinds IsNot Nothing Then rules.Add(Function(r) KindOf(r) <> "" AndAlso kinds.Contains(KindOf(r)))
+        End If
+        ' VIDOP_SELECT @TYPE (Read_VIDOP_DS_2): 1 the operation codes used in payments under contracts, 2 under credit agreements,
+        ' leaving out those whose flag the codes' tuner (FrmTunerVIDOP: KODOP_FOR_KONTRAKT, KODOP_FOR_KREDIT) removed; 0 all.
+        If name = "VIDOP_SELECT" Then
+            Dim list = take("TYPE")
+            If list = "1" OrElse list = "2" Then rules.Add(Function(r) Normal(Cell(r, If(list = "1", "KODOP_FOR_KONTRAKT", "KODOP_FOR_KREDIT"))) <> "0")
+        End If
         If name = "UK_SELECT_181" Then
             Dim kind = take("TYPE")
             If kind IsNot Nothing AndAlso kind <> "0" Then rules.Add(Function(r) Normal(Value(r, "IS_CONTRACT")) = If(kind = "2", "0", "1"))
+            ' «Принятые на обслуживание из другого банка» (@FLAG_ACCEPT 1): the UK with a registration record dated as accepted
+            ' for servicing on a transfer (D_OFORM_PEREVOD, which a UK's first record never has; the acceptance 16.12 and the
+            ' card's transfer records write it).
+            Dim records As Table = Nothing
+            If take("FLAG_ACCEPT") = "1" Then
+                Dim accepted = New HashSet(Of String)(If(tables.TryGetValue("PS_PEREVOD", records), records.Rows, New List(Of Dictionary(Of String, Object))).
+                    Where(Function(x) Not TypeOf Cell(x, "D_OFORM_PEREVOD") Is DBNull).Select(Function(x) Normal(Cell(x, "PS_ID"))))
+                rules.Add(Function(r) accepted.Contains(Normal(Cell(r, "PS_ID"))))
+            End If
         End If
         If name.StartsWith("OPLATA_SELECT") Then
             For Each k In passed.Keys.Where(Function(x) x.EndsWith("_BEG") OrElse x.EndsWith("_END") OrElse x.EndsWith("_LIST") OrElse x.EndsWith("_S") OrElse x.EndsWith("_PO")).ToList()
@@ -2008,6 +2030,21 @@ Public Class SqlStore
             If partner IsNot Nothing Then rules.Add(Function(r) TdsType.ToText(Value(r, "NAMEP")).ToUpperInvariant().Contains(partner))
         End If
         Return Function(r) narrow(r) AndAlso rules.All(Function(x) x(r))
+    End Function
+
+    ''' <summary>The kind of contract (one digit) of a contract's row, or of a payment's or PD's contract or UK (the UK's
+    ''' contract, else the kind digit of its number, VK.4.vb:86); "" when it has none.</summary>
+    Private Function KindOf(r As Dictionary(Of String, Object)) As String
+        Dim kind = Value(r, "VID_KONTR")
+        If TypeOf kind Is DBNull AndAlso Not TypeOf Cell(r, "DOG_ID") Is DBNull Then kind = Lookup("DOGOVOR", "DOG_ID", Cell(r, "DOG_ID"), "VID_KONTR")
+        Dim ps As Table = Nothing
+        If TypeOf kind Is DBNull AndAlso Not TypeOf Cell(r, "PS_ID") Is DBNull AndAlso Not r.ContainsKey("N_PS") AndAlso tables.TryGetValue("PS", ps) Then
+            Dim uk = ps.Rows.FirstOrDefault(Function(x) Normal(Cell(x, "PS_ID")) = Normal(Cell(r, "PS_ID")))
+            If uk IsNot Nothing AndAlso uk IsNot r Then Return KindOf(uk)
+        End If
+        Dim number = TdsType.ToText(Cell(r, "N_PS"))
+        If TypeOf kind Is DBNull AndAlso number.Length >= 20 Then kind = number.Substring(19, 1)
+        Return If(TypeOf kind Is DBNull, "", TdsType.ToText(kind).Trim())
     End Function
 
     ''' <summary>Whether a kind of contract is a credit agreement's (its VID_KONTR row of TYPE 2).</summary>

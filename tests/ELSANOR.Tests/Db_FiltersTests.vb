@@ -58,6 +58,75 @@ Public Class Db_FiltersTests
     End Sub
 
     <Fact>
+    Public Sub FilterAcceptedFromAnotherBank_ListsTheUkTransferredHere() ' 6.1 «Принятые на обслуживание из другого банка» (@FLAG_ACCEPT 1)
+        Using jobs As New DocumentJobs(db)
+            jobs.RegisterUK()
+            Dim accepted = jobs.RegisterUK()
+            Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+            ' The UK's registration records in its card: the first one that of the bank it came from, closed on the transfer
+            ' (6.1.1), then this bank's, dated as accepted for servicing.
+            Dim record = Sub(card As Form, button As String, regnb As String, accept As String, closed As String)
+                             Jobs06_UkMoreTests.WhenOpen(Of FrmUK_Perevod)(Sub(p)
+                                                                               p.tbREGNB1.Text = regnb.Split("/"c)(0)
+                                                                               p.tbREGNB2.Text = regnb.Split("/"c)(1)
+                                                                               p.tbD_OFORM_PEREVOD.Text = accept
+                                                                               p.tbD_CLOSE.Text = closed
+                                                                               p.cmbO_CLOSE.Text = If(closed = "", "", "6.1.1")
+                                                                               DocumentJobs.Handler(p, "btnSave_Click", p, EventArgs.Empty)
+                                                                           End Sub)
+                             DocumentJobs.Handler(card, button, card, EventArgs.Empty)
+                         End Sub
+            jobs.Driving(Of FrmUK_Contract)(Sub() frm.Edit(),
+                Sub(card) Jobs06_UkMoreTests.OnCard(card, Sub()
+                                                              card.gridPerevod.SetCurrentRow(0)
+                                                              record(card, "btnEditPerevod_Click", "2222/0000", "", Format(gBaseDate.AddDays(-10), "dd.MM.yyyy"))
+                                                              record(card, "btnAddPerevod_Click", BCCAS.Current.Bank.REGNB, Format(gBaseDate.AddDays(-5), "dd.MM.yyyy"), "")
+                                                              DocumentJobs.Handler(card, "btnSave_Click", card, EventArgs.Empty)
+                                                          End Sub), DialogResult.Yes)
+            Assert.True("Изменения внесены в базу данных." = jobs.Messages.Last(), String.Join(" | ", jobs.Messages))
+            Try
+                Choose(frm, frm.DocumentsContextMenuFilter, frm.menuFilterAccept)
+                Assert.Equal({CStr(accepted)}, Listed(frm, "PS_ID"))
+            Finally
+                FrmMDI_UK.Filter = FrmMDI_UK.FilterUK.All
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FilterContractKinds_ListTheContractsPaymentsAndPdOfTheKinds() ' 5.1, 7.1, 9.1 «Код вида контракта» (@VID_KONTR "12349", "56")
+        Using jobs As New DocumentJobs(db)
+            Dim loose = jobs.AddPayment("10")
+            Dim ps = jobs.RegisterUK()
+            jobs.RegisterUK(credit:=True)
+            Dim nPS = CStr(jobs.Rows("UK_SELECT", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single(Function(r) CInt(r("PS_ID")) = ps)("N_PS")).Trim()
+            Dim underUk = jobs.AddPayment("100", nPS:=nPS)
+            jobs.AddDocument(ps, "А-1", "70")
+            Dim contracts = jobs.Open(Of FrmMDI_DOGOVOR)(MDI.MDIForm.Dogovor)
+            Dim payments = jobs.Open(Of FrmMDI_OPLATA)(MDI.MDIForm.Oplata)
+            Dim documents = jobs.Open(Of FrmMDI_PD)(MDI.MDIForm.PD)
+            Try
+                Choose(contracts, contracts.DOGContextMenuFilter, contracts.menuFilterContractType_12349)
+                Assert.Equal({"К-1"}, Listed(contracts, "N_KONTR"))
+                Choose(contracts, contracts.DOGContextMenuFilter, contracts.menuFilterContractType_56)
+                Assert.Equal({"КД-2"}, Listed(contracts, "N_KONTR"))
+                Choose(payments, payments.DocumentsContextMenuFilter, payments.menuFilterContractType_12349)
+                Assert.Equal({underUk}, Jobs07_PaymentsTests.Listed(payments).ToArray())
+                Choose(payments, payments.DocumentsContextMenuFilter, payments.menuFilterContractType_56)
+                Assert.Empty(Jobs07_PaymentsTests.Listed(payments))
+                Choose(documents, documents.DocumentsContextMenuFilter, documents.menuFilterContractType_56)
+                Assert.Empty(Listed(documents, "N_GTD"))
+                Choose(documents, documents.DocumentsContextMenuFilter, documents.menuFilterContractType_12349)
+                Assert.Equal({"А-1"}, Listed(documents, "N_GTD"))
+            Finally
+                FrmMDI_DOGOVOR.Filter = FrmMDI_DOGOVOR.FilterDogovor.NoFilter
+                FrmMDI_OPLATA.Filter = 0
+                FrmMDI_PD.Filter = FrmMDI_PD.FilterPD.All
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub FilterDirectionAndAdvancedFilter_NarrowThePayments() ' 7.1 «Списание» (@FLAG_DIRECTION -1), «Расширенный фильтр» (sums)
         Using jobs As New DocumentJobs(db)
             Dim credited = jobs.AddPayment("100", "1")
@@ -111,6 +180,46 @@ Public Class Db_FiltersTests
         End Using
         Return CStr(jobs.Rows("SPR_VAL_OPR_SELECT_VO", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single(Function(r) CStr(r("N_UVED")) = nUved)("SPR_ID"))
     End Function
+
+    <Fact>
+    Public Sub OperationUnderUk_IsSavedInTheUksCurrencyAndFilteredByUk() ' 8.1 a VO under a UK; «ВО по УК: все» (@FLAG_UK 1)
+        Using jobs As New DocumentJobs(db)
+            Operation(jobs, "У-1", contract:=False)
+            Dim ps = jobs.RegisterUK()
+            Dim nPS = CStr(jobs.Rows("UK_SELECT", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single(Function(r) CInt(r("PS_ID")) = ps)("N_PS")).Trim()
+            Dim frm = jobs.Open(Of FrmMDI_VO)(MDI.MDIForm.VO)
+            Dim valk As String = Nothing, offered As String() = Nothing
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmSPR_VAL_OPRD_181I)(
+                    Sub(d)
+                        d.tbD_PRED.Text = "02.04.2024"
+                        d.cmbDIRECTION.SelectedIndex = d.cmbDIRECTION.FindString("1")
+                        d.tbN_UVED.Text = "У-2"
+                        d.tbD_UVED.Text = "01.04.2024"
+                        d.tbD_SPR.Text = "01.04.2024"
+                        d.cmbPS.SelectedIndex = d.cmbPS.FindString(nPS)
+                        offered = d.cmbVALK.Items.Cast(Of Object).Select(Function(x) CStr(x)).ToArray()
+                        valk = d.cmbVALK.Text
+                        d.cmbKODOP.SelectedIndex = 0 ' the first code used under contracts
+                        d.cmbVALP.Text = "840"
+                        d.tbSUMP.Text = "100"
+                        d.tbSUMK.Text = "100"
+                        d.cmbPR_PRED_DOC.SelectedIndex = 4
+                        d.cmdAdd.PerformClick()
+                    End Sub)
+                frm.Add("2")
+                Assert.True(answers.Texts.Any(Function(t) t.Contains("Справка добавлена.")), String.Join(" | ", answers.Texts))
+            End Using
+            Assert.Equal({"840"}, offered) ' the UK's currencies (PS_VALUTES), its contract's
+            Assert.Equal("840", valk)
+            Try
+                Choose(frm, frm.DocumentsContextMenuFilter, frm.menuFilterUK)
+                Assert.Equal({"У-2"}, Listed(frm, "N_UVED"))
+            Finally
+                FrmMDI_VO.Filter = FrmMDI_VO.FilterVO.All
+            End Try
+        End Using
+    End Sub
 
     <Fact>
     Public Sub FilterOperationsByContract_ListsOnlyTheOperationsUnderAContract() ' 8.1 «ВО по контрактам: все» (@FLAG_DOGOVOR 1)
