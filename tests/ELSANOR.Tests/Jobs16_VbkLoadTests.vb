@@ -82,4 +82,64 @@ Public Class Jobs16_VbkLoadTests
         Assert.Equal(Now.Date, CDate(loaded).Date)
         Assert.Equal({"181-И", "6.1.1", "1027700000001", "1027700000001", "7701234567", "770101001", "K-16", "6.1.1", "3", "ООО «Плательщик»", "ДТ-1", "ДТ-2", "300.00"}, seen.ToArray())
     End Sub
+
+    ' 16.11/16.12 A credit agreement's VBK (vbk_kr6) loaded section by section: «Просмотр ВБК и принятие» opens it
+    ' with its resident, agreement and tranche (XML_VBK_CREDIT_SELECT answered from the VBK's stored rows).
+    <Fact>
+    Public Sub LoadCreditVbkWithoutTransaction_IsReviewed()
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "vbkcred_" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        Dim nPS = "2602" & New Random().Next(1000, 9999) & "/2222/0000/2/1"
+        Dim file = IO.Path.Combine(folder, "VBK" & nPS.Replace("/", "_") & "_2222_0000.xml")
+        Dim xml = <TRANSPORT verspo="АСВК">
+                      <THEADER date="05/12/2026" time="10:15:00" regn="2222/0000"><RepType>vbk_kr6</RepType><Bank>ПАО «Банк»</Bank>
+                          <Pasport><%= nPS %></Pasport><Date>02/02/2026</Date></THEADER>
+                      <TBODY><R1>
+                          <Resident>ООО «Заёмщик»</Resident><RegNum>1027700000002</RegNum><RegDate>15/05/2010</RegDate><Inn>7701234568/770101001</Inn>
+                          <Subject/><Rajon/><Gorod/><NPunkt/><Ulica/><Dom/><Korpus/><Ofis/><Pasport0/><KBPr1/><KBDate1/><GR11/><GR12/><Invest/><Sum/>
+                          <Table1><Rec RecID="1"><D101>Kredit GmbH</D101><D102>ГЕРМАНИЯ</D102><D103>276</D103></Rec></Table1>
+                          <Table2><Rec RecID="1"><D104>KR-16</D104><D105>20/01/2026</D105><D106></D106><D107>978</D107><D108>90000.00</D108><D109>31/12/2028</D109><D110/><D111/><D112/></Rec></Table2>
+                          <Table3><Rec RecID="1"><D113>978</D113><D114>45000.00</D114><D115>1</D115><D116>01/03/2026</D116><D117/></Rec></Table3>
+                          <Table4><Rec RecID="1"><D119>2222/0000</D119><D120>02/02/2026</D120><D121/><D122/></Rec></Table4>
+                          <Table5/><Table6/><Table7/><Table8/><Table9/><Razdel8/></R1><R2><Table10/></R2><R3><Table11/></R3><R4><Table12/></R4></TBODY>
+                  </TRANSPORT>
+        IO.File.WriteAllText(file, "<?xml version=""1.0"" encoding=""windows-1251""?>" & vbCrLf & xml.ToString(), Text.Encoding.GetEncoding(1251))
+        ' An earlier VBK pre-loaded, so the list does not open the loading dialog itself.
+        Insert(db.ConnectionString(), "XML_VBK_LOAD_VBK_CREDIT_181_R4_R3_R1_KR", "@XML_VBK_ID", "@XML_VBK", xml.ToString().Replace(nPS, "26020004/2222/0000/2/1"),
+               "@FILENAME", "VBK26020004_2222_0000_2_1.xml", "@FILESIZE", 1)
+        Dim seen As New List(Of String)
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmXmlDoc_PsLoad)(
+                    Sub(f)
+                        f.fileDialog.FileName = file
+                        Run(f, "FillVBK")
+                        Run(f, "LoadOne", False)
+                    End Sub)
+                answers.Answer(Of FrmXmlDoc_ListView)(
+                    Sub(f)
+                        Run(f, "bAdd_Click")
+                        f.gridVBK.SetCurrentRow(f.gridVBK.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("PASPORT").Value) = nPS).Index)
+                        Run(f, "bAccept_Click")
+                    End Sub)
+                answers.Answer(Of FrmXmlDoc_Move)(Sub(m) Return)
+                answers.Answer(Of FrmXmlDoc_UKCredit)(
+                    Sub(f)
+                        seen.AddRange({f.tbResident.Text, f.tbInn.Text, f.tbD104.Text, f.tbD108.Text})
+                        seen.AddRange(f.gvTRANSH.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("D114").Value.ToString()))
+                        ' The tranches' editor numbers a new one after the greatest of their ids.
+                        Assert.All(f.gvTRANSH.Rows.Cast(Of DataGridViewRow), Sub(r) Integer.Parse(r.Cells("XML_VBK_TRANSH_ID").Value.ToString()))
+                        f.DialogResult = DialogResult.Cancel
+                    End Sub)
+                Run(main, "mnuAcceptUKLoad_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Предварительная загрузка ВБК успешно выполнена."))
+                Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("Ошибка"))
+            End Using
+        Finally
+            CloseMainWindow()
+            IO.Directory.Delete(folder, True)
+        End Try
+        Assert.Equal({"ООО «Заёмщик»", "7701234568", "KR-16", "90000.00", "45000.00"}, seen.ToArray())
+    End Sub
 End Class
