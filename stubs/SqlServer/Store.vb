@@ -1020,9 +1020,12 @@ Public Class SqlStore
             For Each tag In {"D104", "D105", "D106", "D107", "D108", "D109"}
                 row(tag) = text(r1.Element("Table2").Element("Rec"), tag)
             Next
-            For Each list In {Tuple.Create("Table1", "XML_VBK_IN_PART", {"D101", "D102", "D103"}), Tuple.Create("Table3", "XML_VBK_PS_PEREVOD", {"D111", "D112", "D113", "D114"}),
-                              Tuple.Create("Table4", "XML_VBK_PS_MOD", {"D115", "D116", "D117", "D118"})}
-                If Not contract OrElse r1.Element(list.Item1) Is Nothing Then Continue For
+            ' A credit's own lists: tranches (table 3), repayment schedule (8), loans (9).
+            For Each list In {Tuple.Create("Table1", "XML_VBK_IN_PART", {"D101", "D102", "D103"})}.Concat(If(contract,
+                             {Tuple.Create("Table3", "XML_VBK_PS_PEREVOD", {"D111", "D112", "D113", "D114"}), Tuple.Create("Table4", "XML_VBK_PS_MOD", {"D115", "D116", "D117", "D118"})},
+                             {Tuple.Create("Table3", "XML_VBK_TRANSH", {"D113", "D114", "D115", "D116", "D117"}), Tuple.Create("Table8", "XML_VBK_GRAF_VOZVR", {"D135", "D136", "D137", "D138", "D139", "D140"}),
+                              Tuple.Create("Table9", "XML_VBK_ZAIM", {"D142", "D143", "D144", "D145"})}))
+                If r1.Element(list.Item1) Is Nothing Then Continue For
                 For Each rec In r1.Element(list.Item1).Elements("Rec")
                     Dim item As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
                     For Each tag In list.Item3
@@ -1043,7 +1046,7 @@ Public Class SqlStore
         row("XML_VBK_ID") = NextId(t, "XML_VBK_ID")
         AddRow("XML_VBK", t, row)
         ' The lists of a VBK deleted before under the same number go with it.
-        For Each listName In {"XML_VBK_IN_PART", "XML_VBK_PS_PEREVOD", "XML_VBK_PS_MOD"}
+        For Each listName In {"XML_VBK_IN_PART", "XML_VBK_PS_PEREVOD", "XML_VBK_PS_MOD", "XML_VBK_TRANSH", "XML_VBK_GRAF_VOZVR", "XML_VBK_ZAIM"}
             Dim old As Table = Nothing
             If tables.TryGetValue(listName, old) Then old.Rows.RemoveAll(Function(r) Normal(Cell(r, "XML_VBK_ID")) = Normal(row("XML_VBK_ID")))
         Next

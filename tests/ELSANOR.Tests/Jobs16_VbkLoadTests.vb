@@ -83,8 +83,8 @@ Public Class Jobs16_VbkLoadTests
         Assert.Equal({"181-И", "6.1.1", "1027700000001", "1027700000001", "7701234567", "770101001", "K-16", "6.1.1", "3", "ООО «Плательщик»", "ДТ-1", "ДТ-2", "300.00"}, seen.ToArray())
     End Sub
 
-    ' 16.11/16.12 A credit agreement's VBK (vbk_kr6) loaded section by section: «Просмотр ВБК и принятие» opens it
-    ' with its resident, agreement and tranche (XML_VBK_CREDIT_SELECT answered from the VBK's stored rows).
+    ' 16.11/16.12 A credit agreement's VBK (vbk_kr6) loaded section by section, and one pre-loaded: «Просмотр ВБК и
+    ' принятие» opens each with its resident, agreement and tranche (XML_VBK_CREDIT_SELECT answered from its stored rows).
     <Fact>
     Public Sub LoadCreditVbkWithoutTransaction_IsReviewed()
         Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "vbkcred_" & Guid.NewGuid().ToString("N"))
@@ -120,8 +120,11 @@ Public Class Jobs16_VbkLoadTests
                 answers.Answer(Of FrmXmlDoc_ListView)(
                     Sub(f)
                         Run(f, "bAdd_Click")
-                        f.gridVBK.SetCurrentRow(f.gridVBK.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("PASPORT").Value) = nPS).Index)
-                        Run(f, "bAccept_Click")
+                        ' The VBK loaded section by section, then the one pre-loaded.
+                        For Each n In {nPS, "26020004/2222/0000/2/1"}
+                            f.gridVBK.SetCurrentRow(f.gridVBK.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("PASPORT").Value) = n).Index)
+                            Run(f, "bAccept_Click")
+                        Next
                     End Sub)
                 answers.Answer(Of FrmXmlDoc_Move)(Sub(m) Return)
                 answers.Answer(Of FrmXmlDoc_UKCredit)(
@@ -140,6 +143,6 @@ Public Class Jobs16_VbkLoadTests
             CloseMainWindow()
             IO.Directory.Delete(folder, True)
         End Try
-        Assert.Equal({"ООО «Заёмщик»", "7701234568", "KR-16", "90000.00", "45000.00"}, seen.ToArray())
+        Assert.Equal({"ООО «Заёмщик»", "7701234568", "KR-16", "90000.00", "45000.00", "ООО «Заёмщик»", "7701234568", "KR-16", "90000.00", "45000.00"}, seen.ToArray())
     End Sub
 End Class
