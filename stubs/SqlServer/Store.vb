@@ -910,7 +910,7 @@ Public Class SqlStore
                       rs.Rows.Add(rs.Columns.Select(Function(c) If(values.ContainsKey(c), values(c), DBNull.Value)).ToArray())
                   End Sub
         For Each r In uk.Rows.Where(Function(x) Matches(x, passed, uk))
-            Dim type = Mid(TdsType.ToText(Cell(r, "N_PS")), 20, 1)
+            Dim type = KindOf(r)
             Dim contract = type <> "" AndAlso "12349".Contains(type)
             add("ВБК", If(contract, "VBKC", "VBKK"), r, DBNull.Value)
             add("Раздел I ВБК", If(contract, "IVBKC", "IVBKK"), r, DBNull.Value)
@@ -1292,7 +1292,7 @@ Public Class SqlStore
         rs.Columns.AddRange(procs("VBK_LIST_TO_CB_S102").Sets(0))
         For Each r In uk.Rows.Where(Function(x) (TypeOf Cell(x, "BANK_ID") Is DBNull OrElse Normal(Cell(x, "BANK_ID")) = bank) AndAlso TypeOf Cell(x, "D_CLOSE") Is Date AndAlso
                                         CDate(Cell(x, "D_CLOSE")).Date >= first AndAlso CDate(Cell(x, "D_CLOSE")).Date <= last AndAlso
-                                        "12349".Contains(Mid(TdsType.ToText(Cell(x, "N_PS")), 20, 1)) = contracts)
+                                        "12349".Contains(KindOf(x)) = contracts)
             Dim client = If(clients Is Nothing, Nothing, clients.Rows.FirstOrDefault(Function(c) Normal(Cell(c, "RESIDENT_ID")) = Normal(Cell(r, "RESIDENT_ID"))))
             rs.Rows.Add(rs.Columns.Select(Function(c) If(c = "NAMER" AndAlso client IsNot Nothing, Cell(client, c), Cell(r, c))).ToArray())
         Next
@@ -1413,7 +1413,7 @@ Public Class SqlStore
         Next
         Dim uk As Table = Nothing
         If Not tables.TryGetValue("PS", uk) Then uk = New Table()
-        Dim kind = Function(r As Dictionary(Of String, Object)) Mid(TdsType.ToText(Cell(r, "N_PS")), 20, 1)
+        Dim kind = Function(r As Dictionary(Of String, Object)) KindOf(r)
         Dim section = If(graph.Success, graph.Groups(1).Value.Substring(0, 1), "")
         Dim uks = uk.Rows.Where(Function(r) Matches(r, ofUser, uk) AndAlso TypeOf Cell(r, "D_PS") Is Date AndAlso CDate(Cell(r, "D_PS")).Date <= last AndAlso
                                             (Not TypeOf Cell(r, "D_CLOSE") Is Date OrElse CDate(Cell(r, "D_CLOSE")).Date >= first) AndAlso
