@@ -225,9 +225,33 @@ Namespace CrystalDecisions
             doc.Save(fileName)
         End Sub
 
-        ''' <summary>Prints the text of the report on the default printer, pages startPage to endPage.</summary>
+        ''' <summary>
+        ''' The lines cut to at most width characters, so that each fits between the page's margins: a table's line
+        ''' is cut before a column (at the same place in every row, as its columns are padded alike), other text
+        ''' at a space; the rest follows indented on the next lines.
+        ''' </summary>
+        Private Function Wrapped(lines As IEnumerable(Of String), width As Integer) As List(Of String)
+            Dim list As New List(Of String)
+            For Each l In lines
+                Dim indent = ""
+                While indent.Length + l.Length > width AndAlso width > 8
+                    Dim room = width - indent.Length
+                    Dim cut = l.LastIndexOf(" | ", room, StringComparison.Ordinal), skip = 3
+                    If cut <= 0 Then cut = l.LastIndexOf(" "c, room) : skip = 1
+                    If cut <= 0 Then cut = room : skip = 0
+                    list.Add(indent & l.Substring(0, cut).TrimEnd())
+                    l = l.Substring(cut + skip)
+                    indent = "    "
+                End While
+                list.Add(indent & l)
+            Next
+            Return list
+        End Function
+
+        ''' <summary>Prints the text of the report on the default printer, pages startPage to endPage, within the margins.</summary>
         Friend Sub Print(report As ReportDocument, copies As Integer, collated As Boolean, startPage As Integer, endPage As Integer)
-            Dim allLines = ToText(report).Replace(vbCr, "").Split(ControlChars.Lf)
+            Dim text = ToText(report).Replace(vbCr, "").Split(ControlChars.Lf)
+            Dim allLines As List(Of String) = Nothing
             Using pd As New PrintDocument(), font As New Font(FontFamily.GenericMonospace, 9)
                 pd.DocumentName = report.Name
                 pd.PrinterSettings.Copies = CShort(Math.Max(1, Math.Min(copies, Short.MaxValue)))
@@ -240,23 +264,30 @@ Namespace CrystalDecisions
                 AddHandler pd.BeginPrint, Sub()
                                               page = 1
                                               lineIndex = 0
+                                              allLines = Nothing
                                           End Sub
                 AddHandler pd.PrintPage, Sub(sender, e)
+                                             ' Mono's printer graphics (CUPS) take a unit of 1/100 inch for a point: scaled, the margins are the page's.
+                                             If Type.GetType("Mono.Runtime") IsNot Nothing Then e.Graphics.ScaleTransform(0.72F, 0.72F)
                                              Dim lineHeight = font.GetHeight(e.Graphics)
+                                             If allLines Is Nothing Then
+                                                 Dim charWidth = e.Graphics.MeasureString(New String("0"c, 100), font, PointF.Empty, StringFormat.GenericTypographic).Width / 100
+                                                 allLines = Wrapped(text, CInt(Math.Floor(e.MarginBounds.Width / charWidth)))
+                                             End If
                                              Dim perPage = Math.Max(1, CInt(Math.Floor(e.MarginBounds.Height / lineHeight)))
-                                             While page < startPage AndAlso lineIndex < allLines.Length
+                                             While page < startPage AndAlso lineIndex < allLines.Count
                                                  lineIndex += perPage
                                                  page += 1
                                              End While
                                              Dim y As Single = e.MarginBounds.Top
                                              For i = 0 To perPage - 1
-                                                 If lineIndex >= allLines.Length Then Exit For
+                                                 If lineIndex >= allLines.Count Then Exit For
                                                  e.Graphics.DrawString(allLines(lineIndex), font, Brushes.Black, e.MarginBounds.Left, y)
                                                  y += lineHeight
                                                  lineIndex += 1
                                              Next
                                              page += 1
-                                             e.HasMorePages = lineIndex < allLines.Length AndAlso page <= endPage
+                                             e.HasMorePages = lineIndex < allLines.Count AndAlso page <= endPage
                                          End Sub
                 pd.Print()
             End Using

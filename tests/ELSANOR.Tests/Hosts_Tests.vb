@@ -90,7 +90,7 @@ Public Class Hosts_Tests
             ' An operation of certificate 7 (form 181-И), as FrmSPR_VAL_OPRD_181I saves it.
             jobs.Insert("SPR_VAL_OPR_INSERT", "@VO_ID", "@RESIDENT_ID", jobs.ResidentID, "@SPR_ID", 7, "@PRIZ_138", "2", "@NPP", 1,
                         "@D_PRED", New Date(2024, 4, 2), "@N_UVED", "15", "@D_UVED", New Date(2024, 4, 1), "@D_SPR", New Date(2024, 4, 1),
-                        "@DIRECTION", "1", "@KODOP", "10100", "@VALP", "840", "@SUMP", 10D, "@VALK", "840", "@SUMK", 10D,
+                        "@DIRECTION", "1", "@KODOP", "10100", "@VALP", "840", "@SUMP", 1234.56D, "@VALK", "840", "@SUMK", 1234.56D,
                         "@N_DOG", "К-7", "@D_DOG", New Date(2024, 1, 10), "@PR_PRED_DOC", 4)
             ReadBCCASSET()
             Dim frm = jobs.Open(Of FrmMDI_VO)(MDI.MDIForm.VO)
@@ -106,6 +106,12 @@ Public Class Hosts_Tests
         End While
         Dim pdf = File.ReadAllBytes(made.First())
         Assert.StartsWith("%PDF", Text.Encoding.ASCII.GetString(pdf, 0, 4))
+        ' Every value is on the page, the sums and the contract's number (right of the first columns) too.
+        Using pdfToText = Process.Start(New ProcessStartInfo("pdftotext", """" & made.First() & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Dim printedText = pdfToText.StandardOutput.ReadToEnd()
+            Assert.Contains("1234,56", printedText)
+            Assert.Contains("К-7", printedText)
+        End Using
     End Sub
 
 End Class
