@@ -374,6 +374,8 @@ Partial Public Class FrmOplataD
 
         ' Runs last, after all lists, the record and the passport selection are in place.
         FillDT()
+        ' The UK's partner kept as entering the UK field keeps it: Mono's closing validates every field, entered or not.
+        cmbPS_GotFocus(cmbPS, EventArgs.Empty)
     End Sub
     Private Sub ReadPrivateIniForTunerOplataD()
         [GLOBAL].blnTunerOplataDAutoFillInPartner = BCCAS.Current.Inifile.Read("TUNER_OPLATAD_IN_PARTNER", "7")

@@ -295,6 +295,40 @@ Public Class Jobs06_UkMoreTests
         End Using
     End Sub
 
+    ' 6.6 «Добавить платёж своего Банка»: the payment card opens under the UK (its field locked) and, saved, closes
+    ' without saying the UK number was changed.
+    <Fact>
+    Public Sub OwnBankPayment_IsAddedUnderTheUK() ' 6.6
+        Using jobs As New DocumentJobs(db)
+            Dim a = Registered(jobs, "24020001/1481/0000/1/1")
+            Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+
+            jobs.Driving(Of FrmUK_Contract)(Sub() frm.Edit(),
+                Sub(card) OnCard(card, Sub()
+                                           CType(Field(card, "cmbVBKSection"), ComboBox).SelectedValue = "R2"
+                                           CType(Field(card, "tabs"), TabControl).SelectedTab = CType(Field(card, "tabOplataInfo"), TabPage)
+                                           WhenOpen(Of FrmOplataD)(
+                                               Sub(payment)
+                                                   Pick(payment, "cmbDIRECTION", "1")
+                                                   Field(payment, "cmbKODOP").Text = "10100"
+                                                   Pick(payment, "cmbVALP", "840")
+                                                   Field(payment, "tbSUMP").Text = "100"
+                                                   Pick(payment, "cmbVALK", "840")
+                                                   Field(payment, "tbSUMK").Text = "100"
+                                                   Pick(payment, "cmbKODS", "840")
+                                                   Pick(payment, "cmbPR_PRED_DOC", "4")
+                                                   Field(payment, "tbD_REFER").Text = Common.gBaseDate.ToString("dd.MM.yyyy")
+                                                   DocumentJobs.Handler(payment, "BtnAdd_Click", payment, EventArgs.Empty)
+                                                   If Not payment.IsDisposed Then payment.Close()
+                                               End Sub)
+                                           DocumentJobs.Handler(card, "mnuCurrentBank_Click", card, EventArgs.Empty)
+                                       End Sub), DialogResult.Yes)
+
+            Assert.Equal({"Платёж добавлен в базу данных."}, jobs.Messages)
+            Assert.Equal(a, CInt(jobs.Rows("OPLATA_SELECT_181", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single()("PS_ID")))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub DocumentFromATransferredVBK_IsAddedToSectionIII() ' 6.6
         Using jobs As New DocumentJobs(db)
