@@ -6,8 +6,9 @@
 set -eu
 export LC_ALL=C
 [ "$(id -u)" -eq 0 ] || { echo "printer stand-in: not root, left as it is" >&2; exit 0; }
-if ! command -v cupsd >/dev/null || ! command -v lpadmin >/dev/null || [ ! -x /usr/lib/cups/backend/cups-pdf ] || ! command -v lpr >/dev/null; then
-  apt-get update -qq && DEBIAN_FRONTEND=noninteractive apt-get install -y -qq cups printer-driver-cups-pdf cups-bsd cups-client >/dev/null
+# pdftotext (poppler-utils) reads a printed PDF back (the printing tests).
+if ! command -v cupsd >/dev/null || ! command -v lpadmin >/dev/null || [ ! -x /usr/lib/cups/backend/cups-pdf ] || ! command -v lpr >/dev/null || ! command -v pdftotext >/dev/null; then
+  apt-get update -qq && DEBIAN_FRONTEND=noninteractive apt-get install -y -qq cups printer-driver-cups-pdf cups-bsd cups-client poppler-utils >/dev/null
 fi
 # cups-pdf writes each user's PDF files into one folder of the spool, each file named with its job number.
 grep -q '^Out /var/spool/cups-pdf/\${USER}$' /etc/cups/cups-pdf.conf ||
