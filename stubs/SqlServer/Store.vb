@@ -496,7 +496,7 @@ Public Class SqlStore
     ''' OPLATA_SPR_CONFIRM_RASPRED adds a link, OPLATA_SPR_CONFIRM_CANCEL_RASPRED takes its sum off the links of the
     ''' payment and PD, CANCEL_RASPRED drops the client's links (all, no client given); these answer Nothing (the status
     ''' follows as usual). OPLATA_SELECT_(NOT)RASPRED list the payments distributed onto the PD (the client's payments
-    ''' with a remainder), SPR_CONFIRM_SELECT_(NOT)RASPRED the PD the payment went to (the client's PD with a remainder).</summary>
+    ''' with a remainder), SPR_CONFIRM_SELECT_(NOT)RASPRED the PD the payment went to (the client's PD with a remainder), each with its columns as the lists join them.</summary>
     Private Function Raspred(name As String, args As List(Of SqlArg)) As CallResult
         Dim passed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
         For Each a In args
@@ -535,8 +535,8 @@ Public Class SqlStore
                                                       If c.StartsWith("SUM_RASPR_THIS") Then Return CObj(here(r))
                                                       If c = "SUM_RASPR_ALL" OrElse c = "SUM_RASPR" Then Return Distributed(r) + Refunded(r)
                                                       If c = "SUM_OST" Then Return Remainder(r)
-                                                      If c.EndsWith("_DOG_ID") Then Return Cell(r, "DOG_ID")
-                                                      Return Cell(r, c)
+                                                      If c.EndsWith("_DOG_ID") Then Return Value(r, "DOG_ID")
+                                                      Return Value(r, c)
                                                   End Function).ToArray())
                 Next
                 Dim res As New CallResult()
@@ -581,8 +581,8 @@ Public Class SqlStore
                                                       If c = "SUM_RASPR_THIS_VOZV" Then Return CObj(here(r))
                                                       If c = "SUM_RASPR_ALL" Then Return Distributed(r) + Refunded(r)
                                                       If c = "SUM_OST" Then Return Remainder(r)
-                                                      If c = "OPL_DOG_ID" Then Return Cell(r, "DOG_ID")
-                                                      Return Cell(r, c)
+                                                      If c = "OPL_DOG_ID" Then Return Value(r, "DOG_ID")
+                                                      Return Value(r, c)
                                                   End Function).ToArray())
                 Next
         End Select
@@ -2118,9 +2118,16 @@ Public Class SqlStore
     Private Shared ReadOnly ContractColumns As String() = {"VID_KONTR", "PARTNER_ID", "N_KONTR", "D_KONTR", "N_DOPSOGL", "D_DOPSOGL", "KVALK", "SUMK",
         "D_BEGIN", "D_END", "R3_G7", "F2_R3_G8", "F2_R3_G9", "F2_R3_G10", "VID_USLUG", "CHECK_321P", "KONTR_SROK", "PRIZ_PROLONG"}
 
+    ''' <summary>The columns of a UK the rows of its records answer from it (by PS_ID).</summary>
+    Private Shared ReadOnly UkColumns As String() = {"N_PS", "D_PS"}
+
+    ''' <summary>The columns of a client the rows of its records that keep none of their own answer from it (by RESIDENT_ID).</summary>
+    Private Shared ReadOnly ClientColumns As String() = {"NAMER", "NAMER_S", "INN", "KPP", "OGRN", "OKPOR", "TELEX", "FIO_F", "FIO_I", "FIO_O", "D_ROGD",
+        "ID_SERIA", "ID_NUMBER", "ID_DATE", "ID_DOC"}
+
     ''' <summary>A column a row does not keep that the selecting procedures join: names by code (types of clients, of
     ''' counterparties and of accounts, countries, currencies, the client's residence), the row's short name for lists, the
-    ''' counterparty's name and country, a UK's contract columns, a group's number of clients (RESIDENTS_COUNT), the last version of a contract (LAST_DOG_NPP) and
+    ''' counterparty's name and country, a UK's contract columns, the UK's and the client's columns of their records, a group's number of clients (RESIDENTS_COUNT), the last version of a contract (LAST_DOG_NPP) and
     ''' whether its kind is a contract's (IS_CONTRACT: 1, a credit agreement's 0; a UK's from its contract, else from the
     ''' kind digit of its number); any other is NULL (RC 0, messages empty).</summary>
     Private Function Joined(column As String, r As Dictionary(Of String, Object)) As Object
@@ -2165,6 +2172,26 @@ Public Class SqlStore
             Dim version = If(tables.TryGetValue("DOGOVOR", t), t.Rows.FirstOrDefault(Function(x) Normal(Cell(x, "DOG_ID")) = Normal(Cell(r, "DOG_ID")) AndAlso
                                                                                          (TypeOf Cell(r, "DOG_NPP") Is DBNull OrElse Normal(Cell(x, "DOG_NPP")) = Normal(Cell(r, "DOG_NPP")))), Nothing)
             If version IsNot Nothing Then Return Cell(version, column)
+        End If
+        ' A row of a UK's records (PS_ID) answers the UK's number and date, and, under no contract of its own, the UK's
+        ' contract (DOG_ID, DOG_NPP) and its columns, as the UK row answers them.
+        Dim uk = If(TypeOf Cell(r, "PS_ID") Is DBNull OrElse Not tables.ContainsKey("PS"), Nothing,
+                    tables("PS").Rows.FirstOrDefault(Function(x) Normal(Cell(x, "PS_ID")) = Normal(Cell(r, "PS_ID"))))
+        If uk IsNot Nothing AndAlso uk IsNot r Then
+            If UkColumns.Contains(column.ToUpperInvariant()) Then Return Cell(uk, column)
+            If TypeOf Cell(r, "DOG_ID") Is DBNull AndAlso (ContractColumns.Contains(column.ToUpperInvariant()) OrElse {"DOG_ID", "DOG_NPP"}.Contains(column.ToUpperInvariant())) Then Return Value(uk, column)
+        End If
+        ' A row of a client's records (RESIDENT_ID) that keeps no such column answers the client's own (its identity
+        ' document ID_DOC: series and number).
+        If ClientColumns.Contains(column.ToUpperInvariant()) AndAlso Not r.ContainsKey(column) AndAlso Not TypeOf Cell(r, "RESIDENT_ID") Is DBNull Then
+            Dim client = If(tables.ContainsKey("RESIDENTS"), tables("RESIDENTS").Rows.FirstOrDefault(Function(x) Normal(Cell(x, "RESIDENT_ID")) = Normal(Cell(r, "RESIDENT_ID"))), Nothing)
+            If client IsNot Nothing AndAlso client IsNot r Then
+                If column.Equals("ID_DOC", StringComparison.OrdinalIgnoreCase) Then
+                    Dim document = String.Join(" ", {"ID_SERIA", "ID_NUMBER"}.Select(Function(k) TdsType.ToText(Cell(client, k)).Trim()).Where(Function(x) x <> ""))
+                    Return If(document = "", DBNull.Value, CObj(document))
+                End If
+                Return Cell(client, column)
+            End If
         End If
         Return Answer(column, Nothing, Nothing, Nothing, NoArgs)
     End Function

@@ -146,6 +146,66 @@ Public Class Jobs16_DistributionTests
         End Try
     End Sub
 
+    ''' <summary>A client's UK registered on its export contract, a PD of 300 USD made in the 181-И PD card (the UK only,
+    ''' no contract) and a payment of 500 USD of the UK made in the payment card: client, PD, payment, UK.</summary>
+    Private Function NewUkWithPdAndPayment(prefix As String, nPS As String, ByRef name As String) As Integer()
+        name = "ООО «" & prefix & " " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@TYPE", "U")
+        Dim dog = Insert(db.ConnectionString(), "DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", client, "@DOG_NPP", 1, "@VID_KONTR", "1",
+                         "@N_KONTR", "К-" & client, "@D_KONTR", New Date(2026, 1, 10))
+        Dim uk = Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@NAMER", name, "@N_PS", nPS, "@D_PS", New Date(2026, 1, 15),
+                        "@DOG_ID", dog, "@DOG_NPP", 1)
+        Dim pd = Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@PD_ID", "@RESIDENT_ID", client, "@PS_ID", uk, "@KODD", "01_3", "@DIRECTION", DBNull.Value,
+                        "@D_DOC", New Date(2026, 2, 1), "@N_GTD", "10000000/010226/0000003", "@VALP", "840", "@SUMP", 300D, "@VALK", "840", "@SUMK", 300D,
+                        "@TYPE", DBNull.Value, "@DOG_ID", DBNull.Value, "@DOG_NPP", DBNull.Value, "@PRIZ_138", "2")
+        Dim paid = Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@PS_ID", uk, "@DOG_ID", dog, "@DOG_NPP", 1,
+                          "@N_KONTR", "К-" & client, "@D_KONTR", New Date(2026, 1, 10), "@DIRECTION", "1", "@KODOP", "10100", "@D_REFER", New Date(2026, 1, 20),
+                          "@VALP", "840", "@SUMP", 500D, "@VALK", "840", "@SUMK", 500D, "@PRIZ_138", "2")
+        Return {client, pd, paid, uk}
+    End Function
+
+    ' 16.24 Distribution of a PD made in the 181-И card (it names only its UK): the PD is listed with the UK's number and
+    ' its contract's number and kind, so it may be distributed; 100 of the UK's payment (listed with its UK number) is
+    ' put onto it by hand.
+    <Fact>
+    Public Sub DistributePd_OfAUkTakesItsContractThroughTheUk()
+        Dim name As String = Nothing
+        Dim ids = NewUkWithPdAndPayment("ПД УК", "26010024/1000/0000/1/1", name)
+        Dim main = MainWindow()
+        Try
+            Dim uk As String = Nothing, contract As String = Nothing, payment As String = Nothing, distributed As Decimal
+            Using answers = New ModalAnswers()
+                answers.Answer(Of FrmRaspSpr_Confirm)(
+                    Sub(f)
+                        f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(name)
+                        Dim listed = f.gridPD.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PD_ID").Value) = ids(1))
+                        uk = CStr(listed.Cells("N_PS").Value)
+                        contract = CStr(listed.Cells("N_KONTR").Value)
+                        f.gridPD.CurrentCell = listed.Cells("PD_ID")
+                        Assert.True(f.btnRasp.Enabled)
+                        Run(f, "btnRasp_Click")
+                    End Sub)
+                answers.Answer(Of FrmRaspSPR_CONFIRMOplata)(
+                    Sub(f)
+                        Dim row = f.gridHandN.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("HN_OPL_ID").Value) = ids(2))
+                        payment = CStr(row.Cells("HN_N_PS").Value)
+                        f.gridHandN.CurrentCell = row.Cells("HN_OPL_ID")
+                        f.TxtSumRasp.Text = "100,00"
+                        Run(f, "btnHandRasp_Click")
+                        distributed = CDec(f.gridHand.Rows.Cast(Of DataGridViewRow).Single().Cells("H_SUM_RASPR_THIS_PD").Value)
+                    End Sub)
+                Run(main, "mnuRaspredPD_Click")
+                Assert.Equal({"Распределение ПД на Платежи (Экспорт товаров): Распределение выполнено успешно. OK"}, answers.Texts)
+            End Using
+            Assert.Equal("26010024/1000/0000/1/1", uk)
+            Assert.Equal("К-" & ids(0), contract)
+            Assert.Equal("26010024/1000/0000/1/1", payment)
+            Assert.Equal(100D, distributed)
+        Finally
+            CloseMainWindow()
+        End Try
+    End Sub
+
     ' 16.25 Mass distribution of PD over payments for one client: each kind checked (export of goods, import of
     ' services, the others cleared) is distributed by its own procedure, in the form's order, and reported finished;
     ' the kinds left unchecked are not run. (Which PD go onto which payments is the database's rule, not the program's.)
