@@ -115,7 +115,7 @@ Public Class SqlStore
             If name = "GTD_INSERT" Then Return GtdInsert(args)
             If name = "U172_INFO_CHECK_COMPLIANCE" Then Return GasPaymentCheck(args)
             If name = "PS_LIST_SALDO" Then Return SaldoList(args)
-            If name = "DOGOVOR_SELECT_LIST_OPLATA" OrElse name = "UK_OPLATA_SELECT" OrElse name = "CRP_VBK_OPLATA_138" Then Return PaymentsOf(name, args)
+            If name = "DOGOVOR_SELECT_LIST_OPLATA" OrElse name = "UK_OPLATA_SELECT" OrElse name = "CRP_VBK_OPLATA_138" OrElse name = "UK_PD_SELECT" Then Return PaymentsOf(name, args)
             If name = "GTD_KVIT_SELECT" OrElse name = "STAT_KVIT_SELECT" Then Return FtsReceipts(name, args)
             If name.EndsWith("_LOG_USERS_SELECT") Then Return LogUsers(name.Substring(0, name.Length - "_USERS_SELECT".Length), args)
             Dim journal = EventLog(name, args)
@@ -2121,6 +2121,9 @@ Public Class SqlStore
     ''' <summary>The columns of a UK the rows of its records answer from it (by PS_ID).</summary>
     Private Shared ReadOnly UkColumns As String() = {"N_PS", "D_PS"}
 
+    ''' <summary>The columns of a PD the rows that refer to it answer from it (by PD_ID).</summary>
+    Private Shared ReadOnly PdColumns As String() = {"SPR_ID", "NPP", "D_PRED", "D_DOC"}
+
     ''' <summary>The columns of a client the rows of its records that keep none of their own answer from it (by RESIDENT_ID).</summary>
     Private Shared ReadOnly ClientColumns As String() = {"NAMER", "NAMER_S", "INN", "KPP", "OGRN", "OKPOR", "TELEX", "FIO_F", "FIO_I", "FIO_O", "D_ROGD",
         "ID_SERIA", "ID_NUMBER", "ID_DATE", "ID_DOC"}
@@ -2163,6 +2166,11 @@ Public Class SqlStore
                 Return Lookup("IN_PART", "PARTNER_ID", Value(r, "PARTNER_ID"), column)
             Case "F2_R3_G10___F2_R3_1_G9"
                 Return Value(r, "F2_R3_G10")
+            Case "NAMEVID"
+                Return Lookup("VID_KONTR", "KOD", Value(r, "VID_KONTR"), "NAMEVID")
+            Case "N_ACCEPT_AKT", "D_ACCEPT_AKT", "N_PUNKT", "NPA"
+                ' A violation's norm, by its type (TYPES_VIOLATIONS).
+                If r.ContainsKey("VIOLATION_TYPE") AndAlso Not r.ContainsKey(column) Then Return Lookup("TYPES_VIOLATIONS", "VIOLATION_TYPE", Cell(r, "VIOLATION_TYPE"), If(column.ToUpperInvariant() = "NPA", "NAME_REGULATORY_ACT", column))
             Case "RESIDENTS_COUNT", "RESIDENTS_COUNT_NSET"
                 Dim members As Table = Nothing
                 Return If(tables.TryGetValue("RESIDENTS_GROUPS", members), members.Rows.Where(Function(x) Normal(Cell(x, "GROUP_ID")) = Normal(Cell(r, "GROUP_ID"))).Count(), 0)
@@ -2180,6 +2188,11 @@ Public Class SqlStore
         If uk IsNot Nothing AndAlso uk IsNot r Then
             If UkColumns.Contains(column.ToUpperInvariant()) Then Return Cell(uk, column)
             If TypeOf Cell(r, "DOG_ID") Is DBNull AndAlso (ContractColumns.Contains(column.ToUpperInvariant()) OrElse {"DOG_ID", "DOG_NPP"}.Contains(column.ToUpperInvariant())) Then Return Value(uk, column)
+        End If
+        ' A row that refers to a PD (PD_ID) and keeps no such column answers the PD's certificate and document.
+        If PdColumns.Contains(column.ToUpperInvariant()) AndAlso Not r.ContainsKey(column) AndAlso Not TypeOf Cell(r, "PD_ID") Is DBNull AndAlso tables.ContainsKey("SPR_CONFIRM") Then
+            Dim pd = tables("SPR_CONFIRM").Rows.FirstOrDefault(Function(x) Normal(Cell(x, "PD_ID")) = Normal(Cell(r, "PD_ID")))
+            If pd IsNot Nothing AndAlso pd IsNot r Then Return Cell(pd, column)
         End If
         ' A row of a client's records (RESIDENT_ID) that keeps no such column answers the client's own (its identity
         ' document ID_DOC: series and number).
@@ -2599,7 +2612,8 @@ Public Class SqlStore
     ''' <summary>DOGOVOR_SELECT_LIST_OPLATA: the payments (OPLATA) of a contract: those of its DOG_ID or of a UK (PS) on it,
     ''' of the version @DOG_NPP (0: all), @TYPE 1 those written off to a UK, 2 the others. UK_OPLATA_SELECT: a UK's payments,
     ''' OPLATA rows (OPLATA_TYPE 0) and those of its VBK, OPLATA_VBK rows (OPLATA_TYPE 1, OPL_ID their OPL_VBK_ID); CRP_VBK_OPLATA_138
-    ''' (a credit VBK's operations) the same, those up to @D_CALC, by date.</summary>
+    ''' (a credit VBK's operations) the same, those up to @D_CALC, by date. UK_PD_SELECT: a UK's PD so, SPR_CONFIRM rows (PD_TYPE 0)
+    ''' and SPR_CONFIRM_VBK rows (PD_TYPE 1, PD_ID their PD_VBK_ID).</summary>
     Private Function PaymentsOf(name As String, args As List(Of SqlArg)) As CallResult
         Dim passed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
         For Each a In args
@@ -2608,11 +2622,14 @@ Public Class SqlStore
         Dim arg = Function(n As String) If(passed.ContainsKey(n), Normal(passed(n)), "")
         Dim rowsOf = Function(t As String) If(tables.ContainsKey(t), tables(t).Rows, New List(Of Dictionary(Of String, Object)))
         Dim found As New List(Of Tuple(Of Integer, Dictionary(Of String, Object)))
+        Dim pds = name = "UK_PD_SELECT"
+        Dim own = If(pds, "SPR_CONFIRM", "OPLATA"), vbk = If(pds, "SPR_CONFIRM_VBK", "OPLATA_VBK")
+        Dim kind = If(pds, "PD_TYPE", "OPLATA_TYPE"), id = If(pds, "PD_ID", "OPL_ID"), vbkId = If(pds, "PD_VBK_ID", "OPL_VBK_ID")
         If name <> "DOGOVOR_SELECT_LIST_OPLATA" Then
-            For Each r In rowsOf("OPLATA").Where(Function(x) Normal(Cell(x, "PS_ID")) = arg("PS_ID"))
+            For Each r In rowsOf(own).Where(Function(x) Normal(Cell(x, "PS_ID")) = arg("PS_ID"))
                 found.Add(Tuple.Create(0, r))
             Next
-            For Each r In rowsOf("OPLATA_VBK").Where(Function(x) Normal(Cell(x, "PS_ID")) = arg("PS_ID"))
+            For Each r In rowsOf(vbk).Where(Function(x) Normal(Cell(x, "PS_ID")) = arg("PS_ID"))
                 found.Add(Tuple.Create(1, r))
             Next
         Else
@@ -2631,14 +2648,14 @@ Public Class SqlStore
         End If
         Dim cols As New List(Of String)
         If procs.ContainsKey(name) AndAlso procs(name).Sets.Count > 0 Then cols.AddRange(procs(name).Sets(0))
-        For Each t In {"OPLATA", "OPLATA_VBK"}
+        For Each t In {own, vbk}
             If tables.ContainsKey(t) Then cols.AddRange(tables(t).Columns.Where(Function(c) Not cols.Contains(c, StringComparer.OrdinalIgnoreCase)))
         Next
         Dim rs As New ResultSet()
         rs.Columns.AddRange(cols)
         For Each f In found
-            rs.Rows.Add(cols.Select(Function(c) If(c.Equals("OPLATA_TYPE", StringComparison.OrdinalIgnoreCase), CObj(f.Item1),
-                                               If(f.Item1 = 1 AndAlso c.Equals("OPL_ID", StringComparison.OrdinalIgnoreCase), Cell(f.Item2, "OPL_VBK_ID"),
+            rs.Rows.Add(cols.Select(Function(c) If(c.Equals(kind, StringComparison.OrdinalIgnoreCase), CObj(f.Item1),
+                                               If(f.Item1 = 1 AndAlso c.Equals(id, StringComparison.OrdinalIgnoreCase), Cell(f.Item2, vbkId),
                                                If(TypeOf Cell(f.Item2, c) Is DBNull, Computed(c, f.Item2), Cell(f.Item2, c))))).ToArray())
         Next
         Dim res As New CallResult()

@@ -423,9 +423,12 @@ Public Class Jobs13_BuildTests
     Public Sub ElectronicVbk_WritesTheViolatingUksVbk()
         Dim nPs As String = Nothing, psID As Integer
         Dim client = ClientWithUk(nPs, psID)
+        ' The norm and the violation as their cards save them: the UK number and the norm's act and point are joined.
+        Dim norm = Insert(db.ConnectionString(), "TYPES_VIOLATIONS_INSERT", "@VIOLATION_TYPE", "@N_ACCEPT_AKT", "173-ФЗ",
+                          "@D_ACCEPT_AKT", New Date(2003, 12, 10), "@N_PUNKT", "статья 19, часть 1, пункт 1", "@NAME_REGULATORY_ACT", "Федеральный закон 173-ФЗ")
         Dim violation = Insert(db.ConnectionString(), "VIOLATIONS_INSERT", "@VIOLATION_ID", "@YEAR", "2025", "@MONTH", "06", "@DECADE", 1,
-                               "@RESIDENT_ID", client, "@PS_ID", psID, "@SPR_PS_ID", psID, "@N_PS", nPs, "@DATE_VIOLATION", New Date(2025, 6, 5),
-                               "@KOD_VAL", "840", "@SUM_VIOLATION", 1000D, "@N_ACCEPT_AKT", "173-ФЗ", "@N_PUNKT", "статья 19, часть 1, пункт 1",
+                               "@RESIDENT_ID", client, "@PS_ID", psID, "@SPR_PS_ID", psID, "@DATE_VIOLATION", New Date(2025, 6, 5),
+                               "@KOD_VAL", "840", "@SUM_VIOLATION", 1000D, "@VIOLATION_TYPE", norm,
                                "@PR_USER_ADD", "Рекомендовано системой", "@PS_IV_I_ID", 1, "@VIOLATION_NPP", 1, "@PR_TO_REPORT", 1)
         Dim vbk = NewFolder(), archives = NewFolder()
         Dim listed As New List(Of String)
@@ -475,9 +478,13 @@ Public Class Jobs13_BuildTests
     Public Sub Espd_MakesTheCopyAndWritesTheEspd()
         Dim nPs As String = Nothing, psID As Integer
         Dim client = ClientWithUk(nPs, psID)
+        ' The PD as the 181-И PD card saves it and the violation referring to it as the violation card does: its UK number,
+        ' certificate and dates are the database's join.
+        Dim pd = Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@PD_ID", "@RESIDENT_ID", client, "@PS_ID", psID, "@SPR_ID", 1, "@NPP", 1,
+                        "@KODD", "01_3", "@D_PRED", New Date(2025, 7, 3), "@D_DOC", New Date(2025, 6, 30), "@N_GTD", "10130010/300625/0000001",
+                        "@VALP", "840", "@SUMP", 7000D, "@VALK", "840", "@SUMK", 7000D, "@DOG_ID", DBNull.Value, "@DOG_NPP", DBNull.Value, "@PRIZ_138", "2")
         Dim violation = Insert(db.ConnectionString(), "VIOLATIONS_INSERT", "@VIOLATION_ID", "@YEAR", "2025", "@MONTH", "07", "@DECADE", 1,
-                               "@RESIDENT_ID", client, "@PS_ID", psID, "@N_PS", nPs, "@PD_ID", 1, "@SPR_ID", 1, "@NPP", 1,
-                               "@D_PRED", New Date(2025, 7, 3), "@D_DOC", New Date(2025, 6, 30), "@VIOLATION_NPP", 1, "@N_ACCEPT_AKT", "173-ФЗ")
+                               "@RESIDENT_ID", client, "@PS_ID", psID, "@SPR_TYPE", "SPR_CONFIRM", "@PD_ID", pd, "@VIOLATION_NPP", 1)
         Dim espd = NewFolder(), archives = NewFolder()
         Dim listed As New List(Of Integer)
         Dim main = MainWindow()

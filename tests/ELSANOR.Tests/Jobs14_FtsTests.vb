@@ -495,9 +495,10 @@ Public Class Jobs14_FtsTests
         Dim nPs = "2406" & tag & "/1000/0000/1/1"
         Dim client = "ООО «Газ " & tag & "»"
         Dim resident = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", client, "@NAMER_FOR_LIST", client)
-        Dim ps = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", resident, "@N_PS", nPs)
+        Dim ps = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", resident, "@N_PS", nPs, "@D_PS", New Date(2024, 6, 3))
         Dim es = Text.Encoding.GetEncoding(1251).GetBytes("<?xml version=""1.0"" encoding=""windows-1251""?><TRANSPORT><THEADER><RepType>ufts_vbk</RepType></THEADER><N_PS>" & nPs & "</N_PS></TRANSPORT>")
-        Rows(db.ConnectionString(), "U172_INFO_INSERT", "@RESIDENT_ID", resident, "@PS_ID", ps, "@NPP", 1, "@N_PS", nPs, "@NAMER", client,
+        ' The request as the UK card makes it (its UK number, date and client are the database's join).
+        Rows(db.ConnectionString(), "U172_INFO_INSERT", "@RESIDENT_ID", resident, "@PS_ID", ps, "@NPP", 1,
              "@INFO_DATE", Common.gBaseDate, "@INFO_RESULT", 1, "@ES_XML", es)
         Dim main = MainWindow()
         Dim kept = {Common.gPathToES172U, Common.gPathProtokol}
@@ -750,9 +751,10 @@ Public Class Jobs14_FtsTests
     ''' </summary>
     Private Function FnsQuery(zapDir As String, account As String, Optional texts As List(Of String) = Nothing) As DataRow
         Dim client = "ООО «Счёт " & account.Substring(2, 6) & "»"
-        Dim resident = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", client, "@NAMER_FOR_LIST", client)
-        Dim schet = Insert(db.ConnectionString(), "ZARUBEZH_SCHET_INSERT", "@SCHET_ID", "@RESIDENT_ID", resident, "@NAMER", client, "@INN", "7701234567",
-                           "@OGRN", "1027700000000", "@N_SCHET", account, "@KODS", "276", "@NAMEB", "Deutsche Bank AG", "@SWIFT", "DEUTDEFFXXX",
+        Dim resident = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", client, "@NAMER_FOR_LIST", client,
+                              "@INN", "7701234567", "@OGRN", "1027700000000")
+        ' The account as its card saves it: the list joins the client's name, INN and OGRN.
+        Dim schet = Insert(db.ConnectionString(), "ZARUBEZH_SCHET_INSERT", "@SCHET_ID", "@RESIDENT_ID", resident, "@N_SCHET", account, "@KODS", "276", "@NAMEB", "Deutsche Bank AG", "@SWIFT", "DEUTDEFFXXX",
                            "@D_OPEN", #1/15/2024#, "@IS_ES", 2)
         Dim main = MainWindow()
         Dim kept = Common.gPathToFNS211PR
