@@ -115,7 +115,7 @@ Public Class SqlStore
             If name = "GTD_INSERT" Then Return GtdInsert(args)
             If name = "U172_INFO_CHECK_COMPLIANCE" Then Return GasPaymentCheck(args)
             If name = "PS_LIST_SALDO" Then Return SaldoList(args)
-            If name = "DOGOVOR_SELECT_LIST_OPLATA" OrElse name = "UK_OPLATA_SELECT" OrElse name = "CRP_VBK_OPLATA_138" Then Return PaymentsOf(name, args)
+            If name = "DOGOVOR_SELECT_LIST_OPLATA" OrElse name = "UK_OPLATA_SELECT" OrElse name = "CRP_VBK_OPLATA_138" OrElse name = "UK_PD_SELECT" Then Return PaymentsOf(name, args)
             If name = "GTD_KVIT_SELECT" OrElse name = "STAT_KVIT_SELECT" Then Return FtsReceipts(name, args)
             If name.EndsWith("_LOG_USERS_SELECT") Then Return LogUsers(name.Substring(0, name.Length - "_USERS_SELECT".Length), args)
             Dim journal = EventLog(name, args)
@@ -496,7 +496,7 @@ Public Class SqlStore
     ''' OPLATA_SPR_CONFIRM_RASPRED adds a link, OPLATA_SPR_CONFIRM_CANCEL_RASPRED takes its sum off the links of the
     ''' payment and PD, CANCEL_RASPRED drops the client's links (all, no client given); these answer Nothing (the status
     ''' follows as usual). OPLATA_SELECT_(NOT)RASPRED list the payments distributed onto the PD (the client's payments
-    ''' with a remainder), SPR_CONFIRM_SELECT_(NOT)RASPRED the PD the payment went to (the client's PD with a remainder).</summary>
+    ''' with a remainder), SPR_CONFIRM_SELECT_(NOT)RASPRED the PD the payment went to (the client's PD with a remainder), each with its columns as the lists join them.</summary>
     Private Function Raspred(name As String, args As List(Of SqlArg)) As CallResult
         Dim passed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
         For Each a In args
@@ -535,8 +535,8 @@ Public Class SqlStore
                                                       If c.StartsWith("SUM_RASPR_THIS") Then Return CObj(here(r))
                                                       If c = "SUM_RASPR_ALL" OrElse c = "SUM_RASPR" Then Return Distributed(r) + Refunded(r)
                                                       If c = "SUM_OST" Then Return Remainder(r)
-                                                      If c.EndsWith("_DOG_ID") Then Return Cell(r, "DOG_ID")
-                                                      Return Cell(r, c)
+                                                      If c.EndsWith("_DOG_ID") Then Return Value(r, "DOG_ID")
+                                                      Return Value(r, c)
                                                   End Function).ToArray())
                 Next
                 Dim res As New CallResult()
@@ -581,8 +581,8 @@ Public Class SqlStore
                                                       If c = "SUM_RASPR_THIS_VOZV" Then Return CObj(here(r))
                                                       If c = "SUM_RASPR_ALL" Then Return Distributed(r) + Refunded(r)
                                                       If c = "SUM_OST" Then Return Remainder(r)
-                                                      If c = "OPL_DOG_ID" Then Return Cell(r, "DOG_ID")
-                                                      Return Cell(r, c)
+                                                      If c = "OPL_DOG_ID" Then Return Value(r, "DOG_ID")
+                                                      Return Value(r, c)
                                                   End Function).ToArray())
                 Next
         End Select
@@ -2118,9 +2118,19 @@ Public Class SqlStore
     Private Shared ReadOnly ContractColumns As String() = {"VID_KONTR", "PARTNER_ID", "N_KONTR", "D_KONTR", "N_DOPSOGL", "D_DOPSOGL", "KVALK", "SUMK",
         "D_BEGIN", "D_END", "R3_G7", "F2_R3_G8", "F2_R3_G9", "F2_R3_G10", "VID_USLUG", "CHECK_321P", "KONTR_SROK", "PRIZ_PROLONG"}
 
+    ''' <summary>The columns of a UK the rows of its records answer from it (by PS_ID).</summary>
+    Private Shared ReadOnly UkColumns As String() = {"N_PS", "D_PS"}
+
+    ''' <summary>The columns of a PD the rows that refer to it answer from it (by PD_ID).</summary>
+    Private Shared ReadOnly PdColumns As String() = {"SPR_ID", "NPP", "D_PRED", "D_DOC"}
+
+    ''' <summary>The columns of a client the rows of its records that keep none of their own answer from it (by RESIDENT_ID).</summary>
+    Private Shared ReadOnly ClientColumns As String() = {"NAMER", "NAMER_S", "INN", "KPP", "OGRN", "OKPOR", "TELEX", "FIO_F", "FIO_I", "FIO_O", "D_ROGD",
+        "ID_SERIA", "ID_NUMBER", "ID_DATE", "ID_DOC"}
+
     ''' <summary>A column a row does not keep that the selecting procedures join: names by code (types of clients, of
     ''' counterparties and of accounts, countries, currencies, the client's residence), the row's short name for lists, the
-    ''' counterparty's name and country, a UK's contract columns, a group's number of clients (RESIDENTS_COUNT), the last version of a contract (LAST_DOG_NPP) and
+    ''' counterparty's name and country, a UK's contract columns, the UK's and the client's columns of their records, a group's number of clients (RESIDENTS_COUNT), the last version of a contract (LAST_DOG_NPP) and
     ''' whether its kind is a contract's (IS_CONTRACT: 1, a credit agreement's 0; a UK's from its contract, else from the
     ''' kind digit of its number); any other is NULL (RC 0, messages empty).</summary>
     Private Function Joined(column As String, r As Dictionary(Of String, Object)) As Object
@@ -2156,6 +2166,11 @@ Public Class SqlStore
                 Return Lookup("IN_PART", "PARTNER_ID", Value(r, "PARTNER_ID"), column)
             Case "F2_R3_G10___F2_R3_1_G9"
                 Return Value(r, "F2_R3_G10")
+            Case "NAMEVID"
+                Return Lookup("VID_KONTR", "KOD", Value(r, "VID_KONTR"), "NAMEVID")
+            Case "N_ACCEPT_AKT", "D_ACCEPT_AKT", "N_PUNKT", "NPA"
+                ' A violation's norm, by its type (TYPES_VIOLATIONS).
+                If r.ContainsKey("VIOLATION_TYPE") AndAlso Not r.ContainsKey(column) Then Return Lookup("TYPES_VIOLATIONS", "VIOLATION_TYPE", Cell(r, "VIOLATION_TYPE"), If(column.ToUpperInvariant() = "NPA", "NAME_REGULATORY_ACT", column))
             Case "RESIDENTS_COUNT", "RESIDENTS_COUNT_NSET"
                 Dim members As Table = Nothing
                 Return If(tables.TryGetValue("RESIDENTS_GROUPS", members), members.Rows.Where(Function(x) Normal(Cell(x, "GROUP_ID")) = Normal(Cell(r, "GROUP_ID"))).Count(), 0)
@@ -2165,6 +2180,31 @@ Public Class SqlStore
             Dim version = If(tables.TryGetValue("DOGOVOR", t), t.Rows.FirstOrDefault(Function(x) Normal(Cell(x, "DOG_ID")) = Normal(Cell(r, "DOG_ID")) AndAlso
                                                                                          (TypeOf Cell(r, "DOG_NPP") Is DBNull OrElse Normal(Cell(x, "DOG_NPP")) = Normal(Cell(r, "DOG_NPP")))), Nothing)
             If version IsNot Nothing Then Return Cell(version, column)
+        End If
+        ' A row of a UK's records (PS_ID) answers the UK's number and date, and, under no contract of its own, the UK's
+        ' contract (DOG_ID, DOG_NPP) and its columns, as the UK row answers them.
+        Dim uk = If(TypeOf Cell(r, "PS_ID") Is DBNull OrElse Not tables.ContainsKey("PS"), Nothing,
+                    tables("PS").Rows.FirstOrDefault(Function(x) Normal(Cell(x, "PS_ID")) = Normal(Cell(r, "PS_ID"))))
+        If uk IsNot Nothing AndAlso uk IsNot r Then
+            If UkColumns.Contains(column.ToUpperInvariant()) Then Return Cell(uk, column)
+            If TypeOf Cell(r, "DOG_ID") Is DBNull AndAlso (ContractColumns.Contains(column.ToUpperInvariant()) OrElse {"DOG_ID", "DOG_NPP"}.Contains(column.ToUpperInvariant())) Then Return Value(uk, column)
+        End If
+        ' A row that refers to a PD (PD_ID) and keeps no such column answers the PD's certificate and document.
+        If PdColumns.Contains(column.ToUpperInvariant()) AndAlso Not r.ContainsKey(column) AndAlso Not TypeOf Cell(r, "PD_ID") Is DBNull AndAlso tables.ContainsKey("SPR_CONFIRM") Then
+            Dim pd = tables("SPR_CONFIRM").Rows.FirstOrDefault(Function(x) Normal(Cell(x, "PD_ID")) = Normal(Cell(r, "PD_ID")))
+            If pd IsNot Nothing AndAlso pd IsNot r Then Return Cell(pd, column)
+        End If
+        ' A row of a client's records (RESIDENT_ID) that keeps no such column answers the client's own (its identity
+        ' document ID_DOC: series and number).
+        If ClientColumns.Contains(column.ToUpperInvariant()) AndAlso Not r.ContainsKey(column) AndAlso Not TypeOf Cell(r, "RESIDENT_ID") Is DBNull Then
+            Dim client = If(tables.ContainsKey("RESIDENTS"), tables("RESIDENTS").Rows.FirstOrDefault(Function(x) Normal(Cell(x, "RESIDENT_ID")) = Normal(Cell(r, "RESIDENT_ID"))), Nothing)
+            If client IsNot Nothing AndAlso client IsNot r Then
+                If column.Equals("ID_DOC", StringComparison.OrdinalIgnoreCase) Then
+                    Dim document = String.Join(" ", {"ID_SERIA", "ID_NUMBER"}.Select(Function(k) TdsType.ToText(Cell(client, k)).Trim()).Where(Function(x) x <> ""))
+                    Return If(document = "", DBNull.Value, CObj(document))
+                End If
+                Return Cell(client, column)
+            End If
         End If
         Return Answer(column, Nothing, Nothing, Nothing, NoArgs)
     End Function
@@ -2572,7 +2612,8 @@ Public Class SqlStore
     ''' <summary>DOGOVOR_SELECT_LIST_OPLATA: the payments (OPLATA) of a contract: those of its DOG_ID or of a UK (PS) on it,
     ''' of the version @DOG_NPP (0: all), @TYPE 1 those written off to a UK, 2 the others. UK_OPLATA_SELECT: a UK's payments,
     ''' OPLATA rows (OPLATA_TYPE 0) and those of its VBK, OPLATA_VBK rows (OPLATA_TYPE 1, OPL_ID their OPL_VBK_ID); CRP_VBK_OPLATA_138
-    ''' (a credit VBK's operations) the same, those up to @D_CALC, by date.</summary>
+    ''' (a credit VBK's operations) the same, those up to @D_CALC, by date. UK_PD_SELECT: a UK's PD so, SPR_CONFIRM rows (PD_TYPE 0)
+    ''' and SPR_CONFIRM_VBK rows (PD_TYPE 1, PD_ID their PD_VBK_ID).</summary>
     Private Function PaymentsOf(name As String, args As List(Of SqlArg)) As CallResult
         Dim passed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
         For Each a In args
@@ -2581,11 +2622,14 @@ Public Class SqlStore
         Dim arg = Function(n As String) If(passed.ContainsKey(n), Normal(passed(n)), "")
         Dim rowsOf = Function(t As String) If(tables.ContainsKey(t), tables(t).Rows, New List(Of Dictionary(Of String, Object)))
         Dim found As New List(Of Tuple(Of Integer, Dictionary(Of String, Object)))
+        Dim pds = name = "UK_PD_SELECT"
+        Dim own = If(pds, "SPR_CONFIRM", "OPLATA"), vbk = If(pds, "SPR_CONFIRM_VBK", "OPLATA_VBK")
+        Dim kind = If(pds, "PD_TYPE", "OPLATA_TYPE"), id = If(pds, "PD_ID", "OPL_ID"), vbkId = If(pds, "PD_VBK_ID", "OPL_VBK_ID")
         If name <> "DOGOVOR_SELECT_LIST_OPLATA" Then
-            For Each r In rowsOf("OPLATA").Where(Function(x) Normal(Cell(x, "PS_ID")) = arg("PS_ID"))
+            For Each r In rowsOf(own).Where(Function(x) Normal(Cell(x, "PS_ID")) = arg("PS_ID"))
                 found.Add(Tuple.Create(0, r))
             Next
-            For Each r In rowsOf("OPLATA_VBK").Where(Function(x) Normal(Cell(x, "PS_ID")) = arg("PS_ID"))
+            For Each r In rowsOf(vbk).Where(Function(x) Normal(Cell(x, "PS_ID")) = arg("PS_ID"))
                 found.Add(Tuple.Create(1, r))
             Next
         Else
@@ -2604,14 +2648,14 @@ Public Class SqlStore
         End If
         Dim cols As New List(Of String)
         If procs.ContainsKey(name) AndAlso procs(name).Sets.Count > 0 Then cols.AddRange(procs(name).Sets(0))
-        For Each t In {"OPLATA", "OPLATA_VBK"}
+        For Each t In {own, vbk}
             If tables.ContainsKey(t) Then cols.AddRange(tables(t).Columns.Where(Function(c) Not cols.Contains(c, StringComparer.OrdinalIgnoreCase)))
         Next
         Dim rs As New ResultSet()
         rs.Columns.AddRange(cols)
         For Each f In found
-            rs.Rows.Add(cols.Select(Function(c) If(c.Equals("OPLATA_TYPE", StringComparison.OrdinalIgnoreCase), CObj(f.Item1),
-                                               If(f.Item1 = 1 AndAlso c.Equals("OPL_ID", StringComparison.OrdinalIgnoreCase), Cell(f.Item2, "OPL_VBK_ID"),
+            rs.Rows.Add(cols.Select(Function(c) If(c.Equals(kind, StringComparison.OrdinalIgnoreCase), CObj(f.Item1),
+                                               If(f.Item1 = 1 AndAlso c.Equals(id, StringComparison.OrdinalIgnoreCase), Cell(f.Item2, vbkId),
                                                If(TypeOf Cell(f.Item2, c) Is DBNull, Computed(c, f.Item2), Cell(f.Item2, c))))).ToArray())
         Next
         Dim res As New CallResult()
