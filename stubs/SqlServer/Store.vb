@@ -125,6 +125,8 @@ Public Class SqlStore
             If name = "P788_QUERY_MAKE" OrElse name = "P788_ES_MAKE" Then Return DtMessage(name, args)
             If Text.RegularExpressions.Regex.IsMatch(name, "^F664_4_R\d_EXPORT") AndAlso procs.ContainsKey(name) AndAlso procs(name).Table = "" Then Return FiguresNotKept(procs(name))
             If name = "VBK_LIST_TO_CB_S102" Then Return ClosedUksToSend(args)
+            If name = "VBK_LIST_TO_CB_S8A" OrElse name = "VBK_LIST_TO_CB_S8A_PREVIEW" Then Return UksToReport(args)
+            If name = "P788_INFO_SELECT" OrElse name = "P788_OPLATA_INFO_SELECT" Then Return PaymentsWithDt(name, args)
             If name = "VIOLATIONS_CHECK_RESIDENTS_TYPE" Then Return ClientsWithoutTypeOrResidence(args)
             If name = "F664_4_PERIOD_CALC_R1" Then Return PeriodSectionI(args, False)
             If name = "F664_4_CALC_R1" Then FixedReport(args) : PeriodSectionI(args, True)
@@ -316,6 +318,8 @@ Public Class SqlStore
                     Next
                 End If
             End If
+            If (name = "U4512_LIST_ECVT" OrElse name = "U4512_LIST_ECKR") AndAlso res.Sets.Count > 0 Then CopyExtensions(res.Sets(0))
+            If name.EndsWith("_DETAILS_SELECT_WITH_KVIT_FNS") AndAlso res.Sets.Count > 0 Then MessagesWithArchive(name, res.Sets(0), passed)
 
             ' Every other result set, and every set of the other verbs, is one row of the status answer.
             Dim firstExtra = If(verb = "SELECT" OrElse verb = "SEL", 1, 0)
@@ -2327,6 +2331,134 @@ Public Class SqlStore
         res.Outputs(If(query, "QUERY_XML", "ES_XML")) = document.ToString()
         Return res
     End Function
+
+    ' ---------------------------------------------------------------- lists of the exchange jobs (issue 26)
+
+    ''' <summary>A column's value as a day (Nothing: NULL or no date).</summary>
+    Private Shared Function DayOf(v As Object) As Date?
+        If v Is Nothing OrElse TypeOf v Is DBNull OrElse TdsType.ToText(v).Trim() = "" Then Return Nothing
+        Return TdsType.ToDate(v).Date
+    End Function
+
+    ''' <summary>VBK_LIST_TO_CB_S8A and _PREVIEW: the bank's UK of the class (@VBK_TYPE 0: contracts, kind 1-4, 9 in the UK
+    ''' number; 1: credit agreements, 5, 6) to report for the period @YEAR, @MONTH, @DEKADE (the week of the 6406-У form:
+    ''' 1-7, 8-14, 15-21, 22 to the month's end) that has in it a payment (OPLATA: D_REFER), a PD (SPR_CONFIRM: D_DOC or
+    ''' D_PRED) or a change of its own (registered D_PS, changed D_PS_MOD, deregistered D_CLOSE). STATUS 1: on the books at
+    ''' the period's end; 2: deregistered in it, not on the bases 6.1.1 / 6.1.3; 3: deregistered earlier, listed for its
+    ''' payments and PD only. KOR_OPLATA and KOR_PD count the period's payments and PD (NULL: none).</summary>
+    Private Function UksToReport(args As List(Of SqlArg)) As CallResult
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim bank = Normal(passed("BANK_ID"))
+        Dim week = CInt(Amount(passed("DEKADE")))
+        Dim first = New Date(CInt(Amount(passed("YEAR"))), CInt(Amount(passed("MONTH"))), 1 + 7 * (week - 1))
+        Dim last = If(week >= 4, New Date(first.Year, first.Month, 1).AddMonths(1).AddDays(-1), first.AddDays(6))
+        Dim kinds = If(Normal(passed("VBK_TYPE")) = "0", "12349", "56")
+        Dim inPeriod = Function(r As Dictionary(Of String, Object), c As String) DayOf(Cell(r, c)).HasValue AndAlso DayOf(Cell(r, c)).Value >= first AndAlso DayOf(Cell(r, c)).Value <= last
+        Dim count = Function(uk As Dictionary(Of String, Object), tableName As String, dates As String())
+                        Dim t As Table = Nothing
+                        If Not tables.TryGetValue(tableName, t) Then Return 0
+                        Return t.Rows.Where(Function(x) Normal(Cell(x, "PS_ID")) = Normal(Cell(uk, "PS_ID")) AndAlso dates.Any(Function(c) inPeriod(x, c))).Count()
+                    End Function
+        Dim res As New CallResult()
+        Dim rs As New ResultSet()
+        rs.Columns.AddRange(procs("VBK_LIST_TO_CB_S8A").Sets(0))
+        Dim uks As Table = Nothing
+        If Not tables.TryGetValue("PS", uks) Then uks = New Table()
+        For Each r In uks.Rows.Where(Function(x) (TypeOf Cell(x, "BANK_ID") Is DBNull OrElse Normal(Cell(x, "BANK_ID")) = bank) AndAlso KindOf(x) <> "" AndAlso kinds.Contains(KindOf(x)) AndAlso
+                                         DayOf(Cell(x, "D_PS")).HasValue AndAlso DayOf(Cell(x, "D_PS")).Value <= last)
+            Dim payments = count(r, "OPLATA", {"D_REFER"}), documents = count(r, "SPR_CONFIRM", {"D_DOC", "D_PRED"})
+            Dim closed = DayOf(Cell(r, "D_CLOSE"))
+            Dim status As Integer
+            If closed.HasValue AndAlso closed.Value < first Then
+                If payments + documents = 0 Then Continue For
+                status = 3
+            ElseIf closed.HasValue AndAlso closed.Value <= last Then
+                If {"6.1.1", "6.1.3"}.Contains(TdsType.ToText(Cell(r, "O_CLOSE")).Trim()) Then Continue For
+                status = 2
+            Else
+                If payments + documents = 0 AndAlso Not inPeriod(r, "D_PS") AndAlso Not inPeriod(r, "D_PS_MOD") Then Continue For
+                status = 1
+            End If
+            rs.Rows.Add(rs.Columns.Select(Function(c) If(c = "STATUS", CObj(status), If(c = "KOR_OPLATA", If(payments > 0, CObj(payments), DBNull.Value),
+                                                          If(c = "KOR_PD", If(documents > 0, CObj(documents), DBNull.Value), Cell(r, c))))).ToArray())
+        Next
+        res.Sets.Add(rs)
+        Return res
+    End Function
+
+    ''' <summary>P788_INFO_SELECT and P788_OPLATA_INFO_SELECT (788-П): the bank's payments credited (DIRECTION 1, 7, 8) from
+    ''' @D_BEG to @D_END (NULL: open), of the client @RESIDENT_ID (NULL: all), that have a ДТ (OPLATA_DT). P788_INFO_SELECT
+    ''' answers each ДТ not yet queried (STATUS_DT 0) with its payment's columns, P788_OPLATA_INFO_SELECT each payment with a
+    ''' ДТ not yet in a message (STATUS_DT other than 7); unticked (SELECT_FLAG), with the client's NAMER.</summary>
+    Private Function PaymentsWithDt(name As String, args As List(Of SqlArg)) As CallResult
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim given = Function(k As String) If(passed.ContainsKey(k), passed(k), DBNull.Value)
+        Dim bank = Normal(given("BANK_ID")), client = Normal(given("RESIDENT_ID"))
+        Dim since = DayOf(given("D_BEG")), till = DayOf(given("D_END"))
+        Dim payments As Table = Nothing, dts As Table = Nothing
+        If Not tables.TryGetValue("OPLATA", payments) Then payments = New Table()
+        If Not tables.TryGetValue("OPLATA_DT", dts) Then dts = New Table()
+        Dim perDt = name = "P788_INFO_SELECT"
+        Dim res As New CallResult()
+        Dim rs As New ResultSet()
+        rs.Columns.AddRange(procs(name).Sets(0))
+        For Each p In payments.Rows.Where(Function(x) (TypeOf Cell(x, "BANK_ID") Is DBNull OrElse Normal(Cell(x, "BANK_ID")) = bank) AndAlso
+                                              (client = ChrW(0) OrElse Normal(Cell(x, "RESIDENT_ID")) = client) AndAlso {"1", "7", "8"}.Contains(Normal(Cell(x, "DIRECTION"))) AndAlso
+                                              DayOf(Cell(x, "D_REFER")).HasValue AndAlso (Not since.HasValue OrElse DayOf(Cell(x, "D_REFER")).Value >= since.Value) AndAlso
+                                              (Not till.HasValue OrElse DayOf(Cell(x, "D_REFER")).Value <= till.Value))
+            Dim own = dts.Rows.Where(Function(d) Normal(Cell(d, "OPL_ID")) = Normal(Cell(p, "OPL_ID")) AndAlso
+                                                 If(perDt, Normal(Cell(d, "STATUS_DT")) = "0", Normal(Cell(d, "STATUS_DT")) <> "7")).ToList()
+            Dim namer = Lookup("RESIDENTS", "RESIDENT_ID", Cell(p, "RESIDENT_ID"), "NAMER")
+            For Each d In If(perDt, own, own.Take(1))
+                rs.Rows.Add(rs.Columns.Select(Function(c) If(c = "SELECT_FLAG", CObj(False), If(c = "NAMER", namer,
+                                                              If(perDt AndAlso Not TypeOf Cell(d, c) Is DBNull, Cell(d, c), Cell(p, c))))).ToArray())
+            Next
+        Next
+        res.Sets.Add(rs)
+        Return res
+    End Function
+
+    ''' <summary>U4512_LIST_ECVT and U4512_LIST_ECKR: an e-copy's DOCUMENT_EXT is the extension its card gave (EXTENSION), else
+    ''' that of its file's name or path, without the dot (NULL: none).</summary>
+    Private Shared Sub CopyExtensions(rs As ResultSet)
+        Dim ext = rs.Columns.IndexOf("DOCUMENT_EXT")
+        Dim from = {"EXTENSION", "NAME_FILE", "PATH"}.Select(Function(c) rs.Columns.IndexOf(c)).ToArray()
+        If ext < 0 Then Return
+        For Each row In rs.Rows.Where(Function(x) TypeOf x(ext) Is DBNull)
+            Dim given = If(from(0) >= 0, TdsType.ToText(row(from(0))).Trim().TrimStart("."c), "")
+            For Each i In from.Skip(1).Where(Function(x) x >= 0 AndAlso given = "")
+                given = Path.GetExtension(TdsType.ToText(row(i)).Trim().Replace("\"c, "/"c)).TrimStart("."c)
+            Next
+            If given <> "" Then row(ext) = given
+        Next
+    End Sub
+
+    ''' <summary>U4512_ESVT_DETAILS_SELECT_WITH_KVIT_FNS and the ECVT one: each message with its archive's NUM_F, DATE_F, DATE_O
+    ''' and ARJFILENAME (the U4512_ESVT / U4512_ECVT row of its FILE_ID), only those of the archives numbered @NUM_F_BEG to
+    ''' @NUM_F_END, made @DATE_F_BEG to @DATE_F_END and sent @DATE_O_BEG to @DATE_O_END (NULL: open).</summary>
+    Private Sub MessagesWithArchive(name As String, rs As ResultSet, passed As Dictionary(Of String, Object))
+        Dim archives As Table = Nothing
+        If Not tables.TryGetValue(name.Substring(0, name.IndexOf("_DETAILS_", StringComparison.Ordinal)), archives) Then archives = New Table()
+        Dim fileID = rs.Columns.IndexOf("FILE_ID")
+        If fileID < 0 Then Return
+        For Each row In rs.Rows.ToList()
+            Dim archive = archives.Rows.FirstOrDefault(Function(a) Normal(Cell(a, "FILE_ID")) = Normal(row(fileID)))
+            For Each c In {"NUM_F", "DATE_F", "DATE_O", "ARJFILENAME"}.Where(Function(x) rs.Columns.Contains(x) AndAlso archive IsNot Nothing)
+                row(rs.Columns.IndexOf(c)) = Cell(archive, c)
+            Next
+            For Each c In {"NUM_F", "DATE_F", "DATE_O"}
+                Dim v = If(archive Is Nothing, DBNull.Value, Cell(archive, c))
+                Dim beg = If(passed.ContainsKey(c & "_BEG"), passed(c & "_BEG"), DBNull.Value), [end] = If(passed.ContainsKey(c & "_END"), passed(c & "_END"), DBNull.Value)
+                Dim outside As Boolean
+                If c = "NUM_F" Then
+                    outside = (Not TypeOf beg Is DBNull AndAlso (TypeOf v Is DBNull OrElse Amount(v) < Amount(beg))) OrElse (Not TypeOf [end] Is DBNull AndAlso (TypeOf v Is DBNull OrElse Amount(v) > Amount([end])))
+                Else
+                    outside = (DayOf(beg).HasValue AndAlso (Not DayOf(v).HasValue OrElse DayOf(v).Value < DayOf(beg).Value)) OrElse (DayOf([end]).HasValue AndAlso (Not DayOf(v).HasValue OrElse DayOf(v).Value > DayOf([end]).Value))
+                End If
+                If outside Then rs.Rows.Remove(row) : Exit For
+            Next
+        Next
+    End Sub
 
     ' ---------------------------------------------------------------- scalar functions (notes/db.md §1.2, §6)
 

@@ -1,7 +1,7 @@
 ' Group 13 of notes/jobs.md: the jobs that build files for the Bank of Russia and FTS from lists a database procedure
-' selects (6406-У, 4927-У, 4498-У, 788-П). The procedure's selection is seeded as the test's own rows; the test checks
-' what the program's code does with them: the files it writes, their names and contents, its journal rows. Archives
-' are packed by the ARJ32.EXE stand-in (stubs/Arj) and read back with Debian's arj.
+' selects (6406-У, 4927-У, 4498-У, 788-П) from the records entered as their cards send them; the test checks what the
+' program's code does with them: the files it writes, their names and contents, its journal rows. Archives are packed
+' by the ARJ32.EXE stand-in (stubs/Arj) and read back with Debian's arj.
 Imports System.IO
 Imports System.Reflection
 
@@ -27,26 +27,28 @@ Public Class Jobs13_BuildTests
         Return Format(rows(i)("DATE_O"), "dd.MM.yyyy") & " " & dateO.Text
     End Function
 
-    ''' <summary>A client with one contract (УК) registered with this bank; its number is new.</summary>
-    Private Function ClientWithUk(ByRef nPs As String, ByRef psID As Integer) As Integer
+    ''' <summary>A client with one contract (УК) registered with this bank (on 01.02.2024 unless told); its number is new.</summary>
+    Private Function ClientWithUk(ByRef nPs As String, ByRef psID As Integer, Optional registered As Date = #2/1/2024#) As Integer
         Dim name = "ООО «ВБК " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
         Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@INN", "7701000013", "@TYPE", "U")
         nPs = (New Random().Next(10000000, 99999999)).ToString() & "/1000/0000/1/1"
         psID = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", nPs, "@NAMER", name,
-                      "@D_PS", New Date(2024, 2, 1), "@PRIZ_138", "2", "@IS_CONTRACT", 1)
+                      "@D_PS", registered, "@PRIZ_138", "2", "@IS_CONTRACT", 1)
         Insert(db.ConnectionString(), "IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", client, "@NAMEP", "Partner GmbH", "@KODS", "276", "@NAMES", "ГЕРМАНИЯ")
         Insert(db.ConnectionString(), "PS_PEREVOD_INSERT", "@PEREVOD_ID", "@RESIDENT_ID", client, "@PS_ID", psID, "@REGNB", "1000/0000",
-               "@D_OFORM_PEREVOD", New Date(2024, 2, 1))
+               "@D_OFORM_PEREVOD", registered)
         Return client
     End Function
 
-    ' 13.17 6406-У → ВБК (контракты), строка 13: the UK the list procedure selects for the period gets its VBK written
-    ' under the 6406-У name, found valid in the protocol, logged as sent and packed with its comment file into the
+    ' 13.17 6406-У → ВБК (контракты), строка 13: the UK with a payment in the period chosen (8-14 October 2025) is
+    ' listed (VBK_LIST_TO_CB_S8A) and gets its VBK written under the 6406-У name, found valid in the protocol, logged as sent and packed with its comment file into the
     ' day's archive in the chosen folder. (The credit agreements' item takes the same path.)
     <Fact>
     Public Sub VbkLine13_WritesTheSelectedUksVbkAndLogsIt()
         Dim nPs As String = Nothing, psID As Integer
         Dim client = ClientWithUk(nPs, psID)
+        Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@PS_ID", psID, "@NPP", 1, "@D_REFER", New Date(2025, 10, 9),
+               "@DIRECTION", "1", "@KODOP", "10100", "@VALP", "840", "@SUMP", 2500D, "@VALK", "840", "@SUMK", 2500D, "@KODS", "276", "@PRIZ_138", "2")
         Dim folder = NewFolder(), protocols = NewFolder()
         Dim period As Object() = Nothing
         Dim main = MainWindow()
@@ -55,10 +57,10 @@ Public Class Jobs13_BuildTests
         Try
             Using answers = New ModalAnswers().Answer(Of FrmSendCB_s10a)(
                 Sub(f)
-                    ' The procedure's selection for the period shown: this UK, on the bank's books.
+                    f.cmbYear.SelectedItem = "2025"
+                    f.cmbMonth.SelectedIndex = 9
+                    f.cmbPeriod.SelectedIndex = 1
                     period = {CInt(f.cmbYear.Text), f.cmbMonth.SelectedIndex + 1, f.cmbPeriod.SelectedIndex + 1}
-                    Rows(db.ConnectionString(), "VBK_LIST_TO_CB_S8A_INSERT", "@YEAR", period(0), "@MONTH", period(1), "@DEKADE", period(2), "@VBK_TYPE", 0,
-                         "@RESIDENT_ID", client, "@PS_ID", psID, "@N_PS", nPs, "@STATUS", 1)
                     f.tbFilePath.Text = folder
                     f.btnReport.PerformClick()
                 End Sub)
@@ -68,7 +70,6 @@ Public Class Jobs13_BuildTests
         Finally
             CloseMainWindow()
             Common.gPathProtokol = kept
-            Rows(db.ConnectionString(), "VBK_LIST_TO_CB_S8A_DELETE", "@RESIDENT_ID", client, "@PS_ID", psID)
         End Try
         Dim name = "VBK" & nPs.Substring(0, 8) & "_1000_0000_1_1_1000_0000.xml"
         Dim copied = ArjExtracted(Path.Combine(folder, "VBK10000000_" & Format(Common.gBaseDate, "yyMMdd") & ".arj"))
@@ -133,15 +134,15 @@ Public Class Jobs13_BuildTests
         Assert.Equal({1, 0, closed.Year, closed.Month, number}, {CInt(logged("REPORT_TYPE")), CInt(logged("VBK_TYPE")), CInt(logged("YEAR")), CInt(logged("MONTH")), CInt(logged("ARJ_NPP"))})
     End Sub
 
-    ' 13.19 4927-У (скрыт) → ВБК (контракты), пункт 14: for the last decade of March 2021 the UK the list procedure selects
-    ' gets its VBK under the 4927-У name, found valid in the protocol, logged as sent (report type 0) and packed into the
+    ' 13.19 4927-У (скрыт) → ВБК (контракты), пункт 14: for the last decade of March 2021 the UK with a payment on 21.03.2021
+    ' is listed (VBK_LIST_TO_CB_S8A) and gets its VBK under the 4927-У name, found valid in the protocol, logged as sent (report type 0) and packed into the
     ' day's archive in the chosen folder. (The credit agreements' item takes the same path.)
     <Fact>
     Public Sub VbkPoint14_WritesTheSelectedUksVbkAndLogsIt()
         Dim nPs As String = Nothing, psID As Integer
-        Dim client = ClientWithUk(nPs, psID)
-        Rows(db.ConnectionString(), "VBK_LIST_TO_CB_S8A_INSERT", "@YEAR", 2021, "@MONTH", 3, "@DEKADE", 3, "@VBK_TYPE", 0,
-             "@RESIDENT_ID", client, "@PS_ID", psID, "@N_PS", nPs, "@STATUS", 1)
+        Dim client = ClientWithUk(nPs, psID, #2/1/2021#)
+        Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@PS_ID", psID, "@NPP", 1, "@D_REFER", New Date(2021, 3, 21),
+               "@DIRECTION", "1", "@KODOP", "10100", "@VALP", "840", "@SUMP", 2500D, "@VALK", "840", "@SUMK", 2500D, "@KODS", "276", "@PRIZ_138", "2")
         Dim folder = NewFolder(), protocols = NewFolder()
         Dim main = MainWindow()
         Dim kept = Common.gPathProtokol
@@ -162,7 +163,6 @@ Public Class Jobs13_BuildTests
         Finally
             CloseMainWindow()
             Common.gPathProtokol = kept
-            Rows(db.ConnectionString(), "VBK_LIST_TO_CB_S8A_DELETE", "@RESIDENT_ID", client, "@PS_ID", psID)
         End Try
         Dim name = "VBK" & nPs.Substring(0, 8) & "_1000_0000_1_1_1000_0000.xml"
         Dim protocol = File.ReadAllText(Path.Combine(protocols, "VBK" & Format(Common.gBaseDate, "yyyyMMdd") & ".txt"), Text.Encoding.Default)
@@ -218,19 +218,21 @@ Public Class Jobs13_BuildTests
     Private Function PaymentWithDt(nd As String) As Integer()
         Dim name = "ООО «788 " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
         Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@INN", "7701000788")
-        Dim payment = Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@D_REFER", Common.gBaseDate.Date, "@SUMP", 1500D, "@VALP", "840")
-        Dim dt = Insert(db.ConnectionString(), "OPLATA_DT_INSERT", "@DT_ID", "@RESIDENT_ID", client, "@OPL_ID", payment, "@ND", nd, "@STATUS_DT", 0)
+        ' A payment credited to the client (direction 1) today, and its ДТ as the payment's ДТ card (FrmOplata_DT) sends it.
+        Dim payment = Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@NPP", 1, "@D_REFER", Common.gBaseDate.Date,
+                             "@DIRECTION", "1", "@KODOP", "10100", "@SUMP", 1500D, "@VALP", "840")
+        Dim dt = Insert(db.ConnectionString(), "OPLATA_DT_INSERT", "@DT_ID", "@RESIDENT_ID", client, "@OPL_ID", payment, "@ND", nd, "@G0121", DBNull.Value,
+                        "@G221", "840", "@G222", 1500D, "@G28221", "", "@G28212", "", "@STATUS_DT", 0)
         Return {client, payment, dt}
     End Function
 
-    ' 13.29 788-П → Формирование запросов информации о ДТ: the client's payment with its ДТ that the list procedure selects is
-    ' chosen; its ДТ is marked as queried and goes into the query the database registers, written under its name
+    ' 13.29 788-П → Формирование запросов информации о ДТ: the client's credited payment of the day with its ДТ is listed
+    ' (P788_INFO_SELECT) and chosen; its ДТ is marked as queried and goes into the query the database registers, written under its name
     ' (UKDT_, as the archive builder looks for it), declared windows-1251; the performer's details are kept.
     <Fact>
     Public Sub DtQuery_MarksTheChosenDtAndWritesTheQuery()
         Dim nd = "10702010/" & Format(Common.gBaseDate, "ddMMyy") & "/" & New Random().Next(1000000, 9999999)
         Dim ids = PaymentWithDt(nd)
-        Rows(db.ConnectionString(), "P788_INFO_INSERT", "@SELECT_FLAG", False, "@RESIDENT_ID", ids(0), "@OPL_ID", ids(1), "@DT_ID", ids(2), "@ND", nd, "@STATUS_DT", 0, "@NPP", 1)
         Dim bank = "Банк " & Guid.NewGuid().ToString("N").Substring(0, 6)
         Dim folder = NewFolder()
         Dim listed As New List(Of String)
@@ -256,7 +258,6 @@ Public Class Jobs13_BuildTests
         Finally
             CloseMainWindow()
             Common.gPathToZAPROS788P = kept
-            Rows(db.ConnectionString(), "P788_INFO_DELETE", "@DT_ID", ids(2))
         End Try
         Assert.Equal({nd}, listed)
         Dim fileName = Path.GetFileName(Directory.GetFiles(folder).Single())
@@ -369,15 +370,13 @@ Public Class Jobs13_BuildTests
         Assert.Matches("^(\d\d\.\d\d\.\d{4}) \1$", shownRow)
     End Sub
 
-    ' 13.33 788-П → ФТС → Формирование электронных сообщений с информацией о зачислении: the client's payment the list
-    ' procedure selects is chosen; its ДТ take the «ЭС сформировано» status and go into the message the database
+    ' 13.33 788-П → ФТС → Формирование электронных сообщений с информацией о зачислении: the client's credited payment of
+    ' the day with a ДТ is listed (P788_OPLATA_INFO_SELECT) and chosen; its ДТ take the «ЭС сформировано» status and go into the message the database
     ' registers, written under its name (NALKO_, as the archive builder looks for it), declared windows-1251.
     <Fact>
     Public Sub CreditingMessage_MarksThePaymentAndWritesTheMessage()
         Dim nd = "10702010/" & Format(Common.gBaseDate, "ddMMyy") & "/" & New Random().Next(1000000, 9999999)
         Dim ids = PaymentWithDt(nd)
-        Rows(db.ConnectionString(), "P788_OPLATA_INFO_INSERT", "@SELECT_FLAG", False, "@RESIDENT_ID", ids(0), "@OPL_ID", ids(1), "@NPP", 1,
-             "@D_REFER", Common.gBaseDate.Date, "@VALP", "840", "@SUMP", 1500D)
         Dim bank = "Банк " & Guid.NewGuid().ToString("N").Substring(0, 6)
         Dim folder = NewFolder()
         Dim listed As New List(Of Integer)
@@ -403,7 +402,6 @@ Public Class Jobs13_BuildTests
         Finally
             CloseMainWindow()
             Common.gPathToES788P = kept
-            Rows(db.ConnectionString(), "P788_OPLATA_INFO_DELETE", "@OPL_ID", ids(1))
         End Try
         Assert.Equal({ids(1)}, listed)
         Dim fileName = Path.GetFileName(Directory.GetFiles(folder).Single())

@@ -223,10 +223,11 @@ Public Class Jobs13_CbExchangeTests
         Dim nPs As String = Nothing, psID As Integer
         Dim client = ClientWithUk(nPs, psID)
         Dim pdf = Text.Encoding.ASCII.GetBytes("%PDF-1.4 copy of the contract")
-        ' An e-copy stored in the database (TYPE_SAVE 2) of the UK's contract, as the list of 4512-У copies shows it.
-        Dim filesID = Insert(db.ConnectionString(), "GRAFIC_FILES_INSERT", "@FILES_ID", "@RESIDENT_ID", client, "@TYPE_SAVE", 2,
-                             "@NAME_FILE", "contract.pdf", "@EXTENSION", "pdf", "@PIC", pdf, "@N_PS", nPs, "@DOCUMENT_DATE", New Date(2024, 1, 15),
-                             "@DOCUMENT_NUMBER", "K-1", "@DOCUMENT_PART_NUMBER", 1, "@DOCUMENT_EXT", "pdf")
+        ' An e-copy stored in the database (TYPE_SAVE 2) of the UK's contract, as the e-copy card (FrmGRAFIC_FILESD_NEW) saves it:
+        ' the list works out its DOCUMENT_EXT from the EXTENSION chosen.
+        Dim filesID = Insert(db.ConnectionString(), "GRAFIC_FILES_INSERT", "@FILES_ID", "@RESIDENT_ID", client, "@TYPE_DOC", "PS", "@PS_ID", psID,
+                             "@TYPE_SAVE", 2, "@PATH", DBNull.Value, "@NAME_FILE", "contract.pdf", "@PIC", pdf, "@EXTENSION", "PDF", "@NAME_DOC", "Контракт",
+                             "@DOCUMENT_NUMBER", "K-1", "@DOCUMENT_DATE", New Date(2024, 1, 15), "@DOCUMENT_PART_NUMBER", 1, "@UID", BCCAS.Current.User.UID)
         Dim folder = NewFolder(), protocols = NewFolder()
         Dim main = MainWindow()
         Dim keptProtocols = Common.gPathProtokol
@@ -249,7 +250,7 @@ Public Class Jobs13_CbExchangeTests
             CloseMainWindow()
             Common.gPathProtokol = keptProtocols
         End Try
-        Dim name = VK.MakeECFileName(nPs, "0000", "20240115", "000001", "pdf")
+        Dim name = VK.MakeECFileName(nPs, "0000", "20240115", "000001", "PDF")
         Assert.Equal(pdf, File.ReadAllBytes(Path.Combine(folder, name)))
         Dim copy = Rows(db.ConnectionString(), "GRAFIC_FILES_SELECT_BY_ID", "@RESIDENT_ID", client, "@FILES_ID", filesID).Rows(0)
         Assert.Equal(name, CStr(copy("EC4512U")))
@@ -343,6 +344,37 @@ Public Class Jobs13_CbExchangeTests
         Assert.Equal(Path.GetFileName(Directory.GetFiles(archives).Single()), CStr(header("ARJFILENAME")))
         Dim details = Rows(db.ConnectionString(), "U4512_ESVT_DETAILS_SELECT_BY_FILE_ID", "@FILE_ID", header("FILE_ID")).Rows
         Assert.Equal(psID, CInt(details.Cast(Of DataRow).Single()("PS_ID")))
+        ' 13.3 Журнал регистрации архивных файлов → «Детализация»: the archive's message is shown in the fields; the journal
+        ' of FTS receipts lists it, for the archive's number, with its archive.
+        Dim detailed As New List(Of String), received As New List(Of String)
+        main = MainWindow()
+        Try
+            Using answers = New ModalAnswers().
+                Answer(Of Frm4512U_ESVT_JOURNAL)(
+                    Sub(f)
+                        Dim rows = Field(Of DataSet)(f, "DS").Tables(0).Rows.Cast(Of DataRow).ToList()
+                        f.GridDoc.CurrentRowIndex = rows.FindIndex(Function(r) CInt(r("FILE_ID")) = CInt(header("FILE_ID")))
+                        f.btnEdit.PerformClick()
+                    End Sub).
+                Answer(Of Frm4512U_ESVT_JOURNAL_DETAILS)(
+                    Sub(f) detailed.AddRange(Field(Of DataSet)(f, "DS").Tables(0).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("N_PC")) & "|" & f.LbCount.Text))).
+                Answer(Of Frm4512U_ESVT_JOURNAL_KVIT_RECEIVE)(
+                    Sub(f)
+                        f.tbNUM_F_BEG.Text = CStr(header("NUM_F"))
+                        f.tbNUM_F_END.Text = CStr(header("NUM_F"))
+                        f.btnSelect.PerformClick()
+                        received.AddRange(Field(Of DataSet)(f, "DS").Tables(0).Rows.Cast(Of DataRow).Select(Function(r) r("N_PC").ToString() & "|" & r("ARJFILENAME").ToString() & "|" & r("NUM_F").ToString()))
+                    End Sub)
+                Run(main, "mnuESVT_Journal_Click")
+                Run(main, "mnuESVT_Journal_Kvit_Click")
+                Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("Ошибка"))
+            End Using
+        Finally
+            CloseMainWindow()
+        End Try
+        Assert.Equal({nPs & "|1 / 1"}, detailed)
+        Assert.Contains(nPs & "|" & CStr(header("ARJFILENAME")) & "|" & CStr(header("NUM_F")), received)
+        Assert.All(received, Function(r) r.EndsWith("|" & CStr(header("NUM_F"))))
     End Sub
 
     ' 13.21 4498-У → Выявление нарушений: detection for the chosen period is run and its violations listed, those of

@@ -36,14 +36,14 @@ Public Class Jobs13_ListsTests
         Return client
     End Function
 
-    ' 13.17 6406-У → ВБК (кредитные договоры), строка 13: the credit agreement's payment and PD, entered as their editors
-    ' send them, are written into its VBK's tables of operations and of documents (CRP_VBK_OPLATA_138 answers the UK's
+    ' 13.17 6406-У → ВБК (кредитные договоры), строка 13: the credit agreement with a payment in the period chosen (8-14
+    ' November 2025) is listed (VBK_LIST_TO_CB_S8A); its payment and PD, entered as their editors send them, are written into its VBK's tables of operations and of documents (CRP_VBK_OPLATA_138 answers the UK's
     ' payments, CRP_VBK_CONFIRM_138_FOR_XML its PD).
     <Fact>
     Public Sub CreditVbkLine13_WritesTheUksPayment()
         Dim nPs As String = Nothing, psID As Integer
-        Dim client = ClientWithCreditUk(nPs, psID)
-        Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@PS_ID", psID, "@NPP", 1, "@D_REFER", New Date(2024, 3, 4),
+        Dim client = ClientWithCreditUk(nPs, psID, "5")
+        Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@PS_ID", psID, "@NPP", 1, "@D_REFER", New Date(2025, 11, 12),
                "@DIRECTION", "1", "@KODOP", "21100", "@VALP", "978", "@SUMP", 1500D, "@VALK", "978", "@SUMK", 1500D, "@KODS", "276", "@PRIZ_138", "2")
         Rows(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@RESIDENT_ID", client, "@PS_ID", psID, "@SPR_ID", 1, "@NPP", 1, "@KODD", "01_3", "@DIRECTION", 1,
              "@D_PRED", #3/12/2024#, "@D_DOC", #3/11/2024#, "@N_GTD", "10702010/110324/0000333", "@SUMP", 1500D, "@VALP", "978", "@SUMK", 1500D,
@@ -55,8 +55,9 @@ Public Class Jobs13_ListsTests
         Try
             Using answers = New ModalAnswers().Answer(Of FrmSendCB_s10a)(
                 Sub(f)
-                    Rows(db.ConnectionString(), "VBK_LIST_TO_CB_S8A_INSERT", "@YEAR", CInt(f.cmbYear.Text), "@MONTH", f.cmbMonth.SelectedIndex + 1,
-                         "@DEKADE", f.cmbPeriod.SelectedIndex + 1, "@VBK_TYPE", 1, "@RESIDENT_ID", client, "@PS_ID", psID, "@N_PS", nPs, "@STATUS", 1)
+                    f.cmbYear.SelectedItem = "2025"
+                    f.cmbMonth.SelectedIndex = 10
+                    f.cmbPeriod.SelectedIndex = 1
                     f.tbFilePath.Text = folder
                     f.btnReport.PerformClick()
                 End Sub)
@@ -66,12 +67,11 @@ Public Class Jobs13_ListsTests
         Finally
             CloseMainWindow()
             Common.gPathProtokol = kept
-            Rows(db.ConnectionString(), "VBK_LIST_TO_CB_S8A_DELETE", "@RESIDENT_ID", client, "@PS_ID", psID)
         End Try
-        Dim name = "VBK" & nPs.Substring(0, 8) & "_1000_0000_2_1_1000_0000.xml"
+        Dim name = "VBK" & nPs.Substring(0, 8) & "_1000_0000_5_1_1000_0000.xml"
         Dim xml = File.ReadAllText(Path.Combine(ArjExtracted(Path.Combine(folder, "KR_10000000_" & Format(Common.gBaseDate, "yyMMdd") & ".arj")), name))
         Assert.Matches("<Table10 [^>]*nRec=""1""", xml)
-        Assert.Contains("<D202>04/03/2024</D202>", xml)
+        Assert.Contains("<D202>12/11/2025</D202>", xml)
         Assert.Matches("<Table11 [^>]*nRec=""1""", xml)
         Assert.Contains("<D302>10702010/110324/0000333</D302>", xml)
     End Sub
@@ -120,10 +120,10 @@ Public Class Jobs13_ListsTests
         Dim nPs As String = Nothing, psID As Integer
         Dim client = ClientWithCreditUk(nPs, psID, "5")
         Dim pdf = Text.Encoding.ASCII.GetBytes("%PDF-1.4 copy of the loan agreement")
-        ' An e-copy stored in the database (TYPE_SAVE 2) of the UK's agreement, as the e-copy editor saves it.
-        Dim filesID = Insert(db.ConnectionString(), "GRAFIC_FILES_INSERT", "@FILES_ID", "@RESIDENT_ID", client, "@TYPE_SAVE", 2,
-                             "@NAME_FILE", "loan.pdf", "@EXTENSION", "pdf", "@PIC", pdf, "@N_PS", nPs, "@DOCUMENT_DATE", New Date(2024, 1, 15),
-                             "@DOCUMENT_NUMBER", "L-1", "@DOCUMENT_PART_NUMBER", 1, "@DOCUMENT_EXT", "pdf")
+        ' An e-copy stored in the database (TYPE_SAVE 2) of the UK's agreement, as the e-copy card (FrmGRAFIC_FILESD_NEW) saves it.
+        Dim filesID = Insert(db.ConnectionString(), "GRAFIC_FILES_INSERT", "@FILES_ID", "@RESIDENT_ID", client, "@TYPE_DOC", "PS", "@PS_ID", psID,
+                             "@TYPE_SAVE", 2, "@PATH", DBNull.Value, "@NAME_FILE", "loan.pdf", "@PIC", pdf, "@EXTENSION", "PDF", "@NAME_DOC", "Кредитный договор",
+                             "@DOCUMENT_NUMBER", "L-1", "@DOCUMENT_DATE", New Date(2024, 1, 15), "@DOCUMENT_PART_NUMBER", 1, "@UID", BCCAS.Current.User.UID)
         Dim folder = NewFolder(), protocols = NewFolder()
         Dim main = MainWindow()
         Dim keptProtocols = Common.gPathProtokol
@@ -146,7 +146,7 @@ Public Class Jobs13_ListsTests
             CloseMainWindow()
             Common.gPathProtokol = keptProtocols
         End Try
-        Dim name = VK.MakeECFileName(nPs, "0000", "20240115", "000001", "pdf")
+        Dim name = VK.MakeECFileName(nPs, "0000", "20240115", "000001", "PDF")
         Assert.Equal(pdf, File.ReadAllBytes(Path.Combine(folder, name)))
         Dim copy = Rows(db.ConnectionString(), "GRAFIC_FILES_SELECT_BY_ID", "@RESIDENT_ID", client, "@FILES_ID", filesID).Rows(0)
         Assert.Equal(name, CStr(copy("EC4512U")))
