@@ -2094,9 +2094,10 @@ Public Class SqlStore
            Decimal.TryParse(TdsType.ToText(v).Trim(), NumberStyles.Float, CultureInfo.InvariantCulture, d) Then Return d
         If TypeOf v Is String AndAlso (column.EndsWith("_ID", StringComparison.OrdinalIgnoreCase) OrElse column.Equals("NPP", StringComparison.OrdinalIgnoreCase)) AndAlso
            Integer.TryParse(DirectCast(v, String).Trim(), NumberStyles.None, CultureInfo.InvariantCulture, n) Then Return n
-        ' A date column (D_*, *_D_*, DKOR, GD1 of a DT) passed as its text yyyyMMdd [HH:mm[:ss]] (FrmGTD_ES) is kept as a date.
-        If TypeOf v Is String AndAlso Text.RegularExpressions.Regex.IsMatch(column, "^(D_.*|.*_D_.*|DKOR|GD\d)$", Text.RegularExpressions.RegexOptions.IgnoreCase) AndAlso
-           Text.RegularExpressions.Regex.IsMatch(DirectCast(v, String).Trim(), "^\d{8}( \d{2}:\d{2}(:\d{2})?)?$") Then Return TdsType.ToDate(DirectCast(v, String).Trim())
+        ' A date column (D_*, *_D_*, *DATE*, DKOR, GD1 of a DT, UPD_SF the time a statistical form was changed) passed as
+        ' its text yyyyMMdd [HH:mm[:ss]] (FrmGTD_ES, a literal of STAT_INSERT) or dd.MM.yyyy HH:mm[:ss] (FrmSTAT_ES) is kept as a date.
+        If TypeOf v Is String AndAlso Text.RegularExpressions.Regex.IsMatch(column, "^(D_.*|.*_D_.*|.*DATE.*|DKOR|GD\d|UPD_.*)$", Text.RegularExpressions.RegexOptions.IgnoreCase) AndAlso
+           Text.RegularExpressions.Regex.IsMatch(DirectCast(v, String).Trim(), "^(\d{8}( \d{2}:\d{2}(:\d{2})?)?|\d{2}\.\d{2}\.\d{4} \d{2}:\d{2}(:\d{2})?)$") Then Return TdsType.ToDate(DirectCast(v, String).Trim())
         Return v
     End Function
 

@@ -386,7 +386,7 @@ Public Class TdsType
         If TypeOf v Is Date Then Return DirectCast(v, Date)
         Dim s = v.ToString().Trim()
         Dim d As Date
-        For Each f In {"yyyyMMdd", "yyyyMMdd HH:mm", "yyyyMMdd HH:mm:ss", "yyyy-MM-ddTHH:mm:ss.fff", "dd.MM.yyyy"}
+        For Each f In {"yyyyMMdd", "yyyyMMdd HH:mm", "yyyyMMdd HH:mm:ss", "yyyy-MM-ddTHH:mm:ss.fff", "dd.MM.yyyy", "dd.MM.yyyy HH:mm", "dd.MM.yyyy HH:mm:ss"}
             If Date.TryParseExact(s, f, CultureInfo.InvariantCulture, DateTimeStyles.None, d) Then Return d
         Next
         Return Date.Parse(s, CultureInfo.InvariantCulture)

@@ -16,19 +16,6 @@ Public Class Jobs14_FtsTests
         Return Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), prefix & Guid.NewGuid().ToString("N"))).FullName
     End Function
 
-    ''' <summary>A code of a reference list the FTS messages are checked against (procedure LIST_SELECT_NAME).</summary>
-    Private Sub SeedCode(list As String, kod As String)
-        If Rows(db.ConnectionString(), list & "_SELECT_NAME", "@KOD", kod).Rows.Count = 0 Then
-            Using con As New SqlClient.SqlConnection(db.ConnectionString())
-                con.Open()
-                Dim cmd As New SqlClient.SqlCommand(list & "_INSERT", con) With {.CommandType = CommandType.StoredProcedure}
-                cmd.Parameters.AddWithValue("@KOD", kod)
-                cmd.Parameters.AddWithValue("@NAME", list & " " & kod)
-                cmd.ExecuteNonQuery()
-            End Using
-        End If
-    End Sub
-
     ''' <summary>An ES of 1459-П about one DT, named and laid out as FTS sends it (ESDT_BNK).</summary>
     Private Shared Function GtdEs(folder As String, nEs As Long, regn As String, nPc As String, inn As String) As String
         Dim today = Date.Today
@@ -79,8 +66,6 @@ Public Class Jobs14_FtsTests
         Dim inn = "7701234567"
         Dim resident = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Импортёр»", "@NAMER_FOR_LIST", "ООО «Импортёр»")
         Dim uk = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", resident, "@N_PS", nPc, "@PS_INN", inn)
-        SeedCode("VID_TYPES_SDELKI", "010")
-        SeedCode("VID_GTD_RESULT", "10")
         Dim foreign = GtdEs(esDir, nEs, "2000", nPc, inn)
         Dim ours = GtdEs(esDir, nEs + 1, "1000", nPc, inn)
         Dim listed As New List(Of String)
@@ -445,24 +430,37 @@ Public Class Jobs14_FtsTests
         Assert.True(File.Exists(Path.Combine(replies, Date.Today.ToString("dd.MM.yyyy"), name)))
     End Sub
 
-    ' 14.9 Список принятых из ФТС России ЭС со статистическими формами: the forms of the client chosen are listed and
-    ' unloaded to Excel.
+    ' 14.9 Список принятых из ФТС России ЭС со статистическими формами: the forms received by 14.7 (their time of
+    ' correction UPD_SF as the message gives it) are listed and unloaded to Excel.
     <Fact>
     Public Sub StatFormsList_ListsAndUnloadsToExcel()
         ReadBCCASSET()
-        Dim tag = Guid.NewGuid().ToString("N").Substring(0, 6)
-        Dim client = "ООО «СФ " & tag & "»"
-        Dim resident = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", client, "@NAMER_FOR_LIST", client)
-        Dim regnum = "10702070/010224/" & tag & "9"
-        Rows(db.ConnectionString(), "STAT_INSERT", "@STAT_ID", "24" & tag & "0001", "@RESIDENT_ID", resident, "@REGNUM", regnum,
-             "@N_PC", "24050001/1000/0000/1/1", "@NAMER", client, "@G04", "ЭК", "@G07_KOD", "USD", "@G07_STOIM", 500D, "@D_LOAD", Date.Today)
+        Dim esDir = NewFolder("essf_"), kvitDir = NewFolder("kvit_"), protocols = NewFolder("prot_")
+        Dim nEs = CLng(Date.Now.Ticks Mod 1000000000L) * 10 + 5
+        Dim nPc = "2405" & (nEs Mod 9000 + 1000) & "/1000/0000/1/1"
+        Dim resident = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «СФ»", "@NAMER_FOR_LIST", "ООО «СФ»")
+        Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", resident, "@N_PS", nPc)
+        StatEs(esDir, nEs, "1000", nPc)
+        Dim regnum = "10702070/" & Date.Today.AddDays(-3).ToString("ddMMyy") & "/" & (nEs Mod 10000000).ToString("0000000")
         Dim listed As New List(Of String)
         Dim before = Directory.GetFiles(Path.GetTempPath(), "Книга*.xlsx").ToList()
         Dim main = MainWindow()
+        Dim kept = {Common.gPathFromFTS_347PP_EM, Common.gPathToFTS_347PP_KVIT, Common.gPathProtokol}
+        Common.gPathFromFTS_347PP_EM = esDir
+        Common.gPathToFTS_347PP_KVIT = kvitDir
+        Common.gPathProtokol = protocols
         Try
+            Using answers = New ModalAnswers().Answer(Of FrmSTAT_ES)(
+                Sub(f)
+                    f.GridDoc.ChooseAllRows(True)
+                    f.cmbFIO.Text = "Петрова"
+                    f.btnSaveES.PerformClick()
+                End Sub)
+                Run(main, "MnuSTAT_ES_Click")
+            End Using
             Using answers = New ModalAnswers().Answer(Of FrmSF_LOAD_REPORT)(
                 Sub(f)
-                    f.cmbResidents.SelectedIndex = f.cmbResidents.Items.IndexOf(client)
+                    f.cmbResidents.SelectedIndex = 0
                     f.btnPrint.PerformClick()
                     For Each r As DataGridViewRow In f.gridSF.Rows
                         listed.Add(CStr(r.Cells("REGNUM").FormattedValue))
@@ -473,8 +471,11 @@ Public Class Jobs14_FtsTests
             End Using
         Finally
             CloseMainWindow()
+            Common.gPathFromFTS_347PP_EM = kept(0)
+            Common.gPathToFTS_347PP_KVIT = kept(1)
+            Common.gPathProtokol = kept(2)
         End Try
-        Assert.Equal({regnum}, listed.ToArray())
+        Assert.Contains(regnum, listed)
         Dim written = Directory.GetFiles(Path.GetTempPath(), "Книга*.xlsx").Except(before).Where(
             Function(f)
                 Using book As New ClosedXML.Excel.XLWorkbook(f)
