@@ -117,6 +117,7 @@ Public Class SqlStore
             If name = "PS_LIST_SALDO" Then Return SaldoList(args)
             If name = "DOGOVOR_SELECT_LIST_OPLATA" OrElse name = "UK_OPLATA_SELECT" OrElse name = "CRP_VBK_OPLATA_138" Then Return PaymentsOf(name, args)
             If name = "GTD_KVIT_SELECT" OrElse name = "STAT_KVIT_SELECT" Then Return FtsReceipts(name, args)
+            If name = "XML_VBK_ZAPROS_DFMVK_LOAD_KVIT" OrElse name = "XML_VBK_ZAPROS_DFMVK_DETAILS_LOAD_KVIT" Then Return VbkRequestReceipt(name, args)
             If name.EndsWith("_LOG_USERS_SELECT") Then Return LogUsers(name.Substring(0, name.Length - "_USERS_SELECT".Length), args)
             Dim journal = EventLog(name, args)
             If journal IsNot Nothing Then Return journal
@@ -306,6 +307,7 @@ Public Class SqlStore
 
             If current IsNot Nothing AndAlso verb <> "SELECT" AndAlso verb <> "SEL" Then Audit(tableName, verb, current, passed)
             If name = "LOG_IN_OUT_SELECT" AndAlso res.Sets.Count > 0 Then CodeNames(res.Sets(0))
+            If name = "XML_VBK_ZAPROS_DFMVK_SELECT" AndAlso selected IsNot Nothing Then VbkRequestArchiveStatus(res.Sets(0), selected, passed)
             If (name = "SPR_CONFIRM_SELECT_SPD" OrElse name = "SPR_VAL_OPR_SELECT_SVO") AndAlso res.Sets.Count > 0 Then OnePerCertificate(res.Sets(0))
             ' An electronic copy's NAME_PATH_URL, as its lists show it: the path or URL, else the name of the file kept here.
             If tableName = "GRAFIC_FILES" AndAlso res.Sets.Count > 0 Then
@@ -1670,6 +1672,74 @@ Public Class SqlStore
         Return res
     End Function
 
+    ''' <summary>XML_VBK_ZAPROS_DFMVK_LOAD_KVIT (an ES of non-acceptance of an archive of VBK requests) and
+    ''' XML_VBK_ZAPROS_DFMVK_DETAILS_LOAD_KVIT (a conclusion on one request's VBK): the receipt is kept on the bank's archive
+    ''' (request) of that file name and size, the last sent, which the answer names (@ARJ_FILEPATH, @VBK_FILEPATH: the
+    ''' archive's request folder); RETURN 10 with @ERROR_MSG when none was sent.</summary>
+    Private Function VbkRequestReceipt(name As String, args As List(Of SqlArg)) As CallResult
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim archive = name = "XML_VBK_ZAPROS_DFMVK_LOAD_KVIT"
+        Dim prefix = If(archive, "ARJ", "VBK")
+        Dim tableName = If(archive, "XML_VBK_ZAPROS_DFMVK", "XML_VBK_ZAPROS_DFMVK_DETAILS")
+        Dim row = SentVbkRequests(tableName, passed, prefix).LastOrDefault()
+        Dim res As CallResult
+        If row Is Nothing Then
+            res = StatusAnswer(10)
+            res.Status = 10
+            res.Outputs("ERROR_MSG") = If(archive, "Архивный файл ", "Файл запроса ВБК ") & TdsType.ToText(passed(prefix & "_FILENAME")) & " не направлялся в Банк России."
+            res.Outputs(prefix & "_FILEPATH") = DBNull.Value
+            Return res
+        End If
+        For Each kv In passed.Where(Function(x) x.Key.StartsWith("KVIT", StringComparison.OrdinalIgnoreCase))
+            row(kv.Key) = kv.Value : AddColumn(tables(tableName), kv.Key)
+        Next
+        Save()
+        res = StatusAnswer(0)
+        res.Outputs("ERROR_MSG") = ""
+        res.Outputs(prefix & "_FILEPATH") = If(archive, Cell(row, "ARJ_FILEPATH"), Lookup("XML_VBK_ZAPROS_DFMVK", "ARJ_ID", Cell(row, "ARJ_ID"), "VBK_PATH"))
+        Return res
+    End Function
+
+    ''' <summary>The bank's rows of an archive of VBK requests (prefix ARJ) or of a request in one (VBK) of the passed file
+    ''' name and size; a request only while its archive is kept.</summary>
+    Private Function SentVbkRequests(tableName As String, passed As Dictionary(Of String, Object), prefix As String) As List(Of Dictionary(Of String, Object))
+        Dim t As Table = Nothing, archives As Table = Nothing
+        If Not tables.TryGetValue(tableName, t) Then Return New List(Of Dictionary(Of String, Object))
+        tables.TryGetValue("XML_VBK_ZAPROS_DFMVK", archives)
+        Dim given = Function(c As String) If(passed.ContainsKey(c), Normal(passed(c)), Nothing)
+        Return t.Rows.Where(Function(r) Normal(Cell(r, prefix & "_FILENAME")) = given(prefix & "_FILENAME") AndAlso Normal(Cell(r, prefix & "_SIZE")) = given(prefix & "_SIZE") AndAlso
+                                (given("BANK_ID") Is Nothing OrElse TypeOf Cell(r, "BANK_ID") Is DBNull OrElse Normal(Cell(r, "BANK_ID")) = given("BANK_ID")) AndAlso
+                                (prefix = "ARJ" OrElse (archives IsNot Nothing AndAlso archives.Rows.Any(Function(a) Normal(Cell(a, "ARJ_ID")) = Normal(Cell(r, "ARJ_ID")))))).ToList()
+    End Function
+
+    ''' <summary>XML_VBK_ZAPROS_DFMVK_DETAILS_GET_ZAPROS_STATUS: -1 for a VBK request never sent (no request of that file name
+    ''' and size in a kept archive), 20 for one whose archive came back not accepted, else 11 (sent).</summary>
+    Private Function VbkRequestStatus(args As List(Of SqlArg)) As Integer
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim last = SentVbkRequests("XML_VBK_ZAPROS_DFMVK_DETAILS", passed, "VBK").LastOrDefault()
+        If last Is Nothing Then Return -1
+        Return If(TdsType.ToText(Lookup("XML_VBK_ZAPROS_DFMVK", "ARJ_ID", Cell(last, "ARJ_ID"), "KVIT_FILENAME")).Trim() <> "", 20, 11)
+    End Function
+
+    ''' <summary>XML_VBK_ZAPROS_DFMVK_SELECT: an archive's ARJ_STATUS, «Не принят» once an ES of its non-acceptance is loaded,
+    ''' «Обработан» once a conclusion on one of its requests is, else «Отправлен»; @ARJ_STATUS -1, 0, 1 keeps those.</summary>
+    Private Sub VbkRequestArchiveStatus(rs As ResultSet, selected As List(Of Dictionary(Of String, Object)), passed As Dictionary(Of String, Object))
+        Dim details As Table = Nothing
+        tables.TryGetValue("XML_VBK_ZAPROS_DFMVK_DETAILS", details)
+        Dim names = {"Отправлен", "Обработан", "Не принят"}
+        Dim column = rs.Columns.IndexOf("ARJ_STATUS")
+        For i = selected.Count - 1 To 0 Step -1
+            Dim a = selected(i)
+            Dim status = If(TdsType.ToText(Cell(a, "KVIT_FILENAME")).Trim() <> "", 2,
+                            If(details IsNot Nothing AndAlso details.Rows.Any(Function(d) Normal(Cell(d, "ARJ_ID")) = Normal(Cell(a, "ARJ_ID")) AndAlso TdsType.ToText(Cell(d, "KVIT_FILENAME")).Trim() <> ""), 1, 0))
+            If passed.ContainsKey("ARJ_STATUS") AndAlso Not TypeOf passed("ARJ_STATUS") Is DBNull AndAlso CInt(passed("ARJ_STATUS")) + 1 <> status Then
+                rs.Rows.RemoveAt(i)
+            ElseIf column >= 0 Then
+                rs.Rows(i)(column) = names(status)
+            End If
+        Next
+    End Sub
+
     ''' <summary>PS_LIST_SALDO: the bank's UK of the clients the user marked for the saldo report (TUNER_REPORTS, report
     ''' PS_SALDO, as its form saves them), of the currency @KVALK when given, with the client's name; the settlement sums
     ''' (SUM_*) are the database's own figures and stay NULL.</summary>
@@ -2355,7 +2425,7 @@ Public Class SqlStore
             Case "DEF_RASPRED_OPLATA", "DEF_RASPRED_OPLATA_VOZV", "DEF_RASPRED_PD"
                 v = DistributionKind(name, args)
             Case "XML_VBK_ZAPROS_DFMVK_DETAILS_GET_ZAPROS_STATUS"
-                v = 0
+                v = VbkRequestStatus(args)
             Case Else
                 Return False
         End Select

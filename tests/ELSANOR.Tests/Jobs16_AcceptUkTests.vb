@@ -260,6 +260,8 @@ Public Class Jobs16_AcceptUkTests
                         f.tbFolderARJ.Text = folder
                         Run(f, "FillGrid_ZAPROS", False)
                         Assert.Equal(3, f.gridZAPROS.RowCount)
+                        ' None of them was sent yet.
+                        Assert.All(f.gridZAPROS.Rows.Cast(Of DataGridViewRow), Sub(r) Assert.Equal("Запрос не направлялся в Банк России", r.Cells("ZAPROS_STATUS").Value))
                         Dim row = f.gridZAPROS.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ZAPROS_NAME").Value) = unsigned)
                         Assert.Equal("26020001/2222/0000/1/1", row.Cells("N_PS").Value)
                         Assert.Equal("2222/0000", row.Cells("REGNB_CLOSE").Value)
@@ -278,7 +280,10 @@ Public Class Jobs16_AcceptUkTests
                         said = build(signed)
                         Assert.True(said.Contains("которые не зашифрованы.") AndAlso Not said.Contains("КА"), said)
                         said = build(sealed)
-                        Assert.True(Not said.Contains("невозможно включить") AndAlso said.Contains("успешно сформирован"), said)
+                        Assert.True(Not said.Contains("невозможно включить") AndAlso Not said.Contains("уже были отправлены") AndAlso said.Contains("успешно сформирован"), said)
+                        Run(f, "FillGrid_ZAPROS", False)
+                        Assert.Equal({"Запрос не направлялся в Банк России", "Запрос не направлялся в Банк России", "Запрос направлен в Банк России"},
+                                     {unsigned, signed, sealed}.Select(Function(n) f.gridZAPROS.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ZAPROS_NAME").Value) = n).Cells("ZAPROS_STATUS").Value).ToArray())
                     End Sub)
                 Run(main, "mnuAcceptUKArch_Click")
             End Using
@@ -290,6 +295,87 @@ Public Class Jobs16_AcceptUkTests
             gPathProtokol = protocols
             IO.Directory.Delete(folder, True)
         End Try
+    End Sub
+
+    ' 16.10 «Журнал регистрации архивных файлов» of the VBK requests: an archive built is shown as sent; the Bank of
+    ' Russia's ES of its non-acceptance (ERRDIVBK) or a conclusion on its request (DIVBK), loaded in the journal's
+    ' «Загрузить», shows it as not accepted or processed.
+    <Fact>
+    Public Sub RequestArchiveJournal_ShowsEachArchiveSentUntilItsReceiptIsLoaded()
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "dfmvkj_" & Guid.NewGuid().ToString("N"))
+        Dim kvitDir = IO.Directory.CreateDirectory(IO.Path.Combine(folder, "kvit")).FullName
+        Dim regn = BCCAS.Current.Bank.REGNB
+        ' Two requests signed and encrypted (16.9 writes them, the client's tools seal them), each into an archive of its own.
+        Dim requests = {7, 8}.Select(Function(n)
+                                         Dim name = "UKVBK2603000" & n & "_2222_0000_1_1_" & regn.Replace("/", "_") & "_" & Format(Today, "yyMMdd") & ".xml"
+                                         Dim body = New Byte(899) {}
+                                         Call New Random(n).NextBytes(body)
+                                         IO.File.WriteAllBytes(IO.Path.Combine(folder, name), body)
+                                         Return name
+                                     End Function).ToArray()
+        Dim archives As New List(Of IO.FileInfo)
+        Dim statuses As New Dictionary(Of String, String)
+        Dim stamp = Function(day As String, time As String, d As Date) "<" & day & ">" & d.ToString("dd'/'MM'/'yyyy") & "</" & day & "><" & time & ">" & d.ToString("HH:mm:ss") & "</" & time & ">"
+        Dim protocols = gPathProtokol
+        Dim main = MainWindow()
+        Try
+            gPathProtokol = folder
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmXmlDoc_1216_JOURNAL)(
+                    Sub(j)
+                        For Each r As DataGridViewRow In j.gridARJ.Rows
+                            statuses(CStr(r.Cells("ARJ_FILENAME").Value)) = CStr(r.Cells("ARJ_STATUS").Value)
+                        Next
+                        ' The receipts of both archives come in: the first is not accepted, the second's request has its conclusion.
+                        Dim sent = archives(0), request = New IO.FileInfo(IO.Path.Combine(folder, requests(1)))
+                        IO.File.WriteAllText(IO.Path.Combine(kvitDir, "ERRDIVBK_" & regn.Replace("/", "_") & "_" & Format(Today, "yyMMdd") & "_001.xml"),
+                            "<?xml version=""1.0"" encoding=""windows-1251""?><KVIT><REGN>" & regn & "</REGN><ARH>" & sent.Name & "</ARH><SIZE_ARH>" & sent.Length &
+                            "</SIZE_ARH>" & stamp("DATE_ARH", "TIME_ARH", sent.LastWriteTime) &
+                            stamp("DATE_KVIT", "TIME_KVIT", Now) & "<OPER>ДФМиВК</OPER><CONTACT_INFO>495 000-00-01</CONTACT_INFO>" &
+                            "<ERRORS><ERR_REC><KOD_ERR>001</KOD_ERR><NAM_ERR>Архивный файл не читается</NAM_ERR></ERR_REC></ERRORS></KVIT>", Text.Encoding.GetEncoding(1251))
+                        IO.File.WriteAllText(IO.Path.Combine(kvitDir, "DIVBK26030008_2222_0000_1_1_" & Format(Today, "yyMMdd") & "_01.xml"),
+                            "<?xml version=""1.0"" encoding=""windows-1251""?><KVIT><REGN>" & regn & "</REGN><ES>" & request.Name & "</ES><SIZE_ES>" & request.Length &
+                            "</SIZE_ES>" & stamp("DATE_ES", "TIME_ES", request.LastWriteTime) & "<REZ_ES>0</REZ_ES>" &
+                            stamp("DATE_KVIT", "TIME_KVIT", Now) & "<OPER>ДФМиВК</OPER><CONTACT_INFO>495 000-00-01</CONTACT_INFO></KVIT>", Text.Encoding.GetEncoding(1251))
+                        answers.Yes = False
+                        Run(j, "btnLoad_Click")
+                        For Each r As DataGridViewRow In j.gridARJ.Rows
+                            statuses(CStr(r.Cells("ARJ_FILENAME").Value) & " after") = CStr(r.Cells("ARJ_STATUS").Value)
+                        Next
+                    End Sub)
+                answers.Answer(Of FrmXmlDoc_1216_KVITOK)(
+                    Sub(k)
+                        k.tbFolderKVIT.Text = kvitDir
+                        Run(k, "FillKVIT", False, True)
+                        Assert.Equal(2, k.gridKVIT.RowCount)
+                        k.gridKVIT.ChooseAllRows(True)
+                        Run(k, "btnLoadReply_Click")
+                    End Sub)
+                answers.Answer(Of FrmXmlDoc_1216_ARJ)(
+                    Sub(f)
+                        f.tbFolderZAPROS.Text = folder
+                        f.tbFolderARJ.Text = folder
+                        f.cmbFIO.Text = "Иванова А. А." : f.tbDOLGNOST.Text = "Начальник отдела" : f.tbTELEFON.Text = "495 000-00-00"
+                        For Each name In requests
+                            Run(f, "FillGrid_ZAPROS", False)
+                            For Each r As DataGridViewRow In f.gridZAPROS.Rows
+                                f.gridZAPROS.ChooseRow(r.Index, CStr(r.Cells("ZAPROS_NAME").Value) = name)
+                            Next
+                            Dim before = IO.Directory.GetFiles(folder, "*.arj")
+                            Run(f, "btnMakeARJ_Click")
+                            archives.Add(New IO.FileInfo(IO.Directory.GetFiles(folder, "*.arj").Except(before).Single()))
+                        Next
+                        Run(f, "btnJournal_Click")
+                    End Sub)
+                Run(main, "mnuAcceptUKArch_Click")
+            End Using
+        Finally
+            CloseMainWindow()
+            gPathProtokol = protocols
+            IO.Directory.Delete(folder, True)
+        End Try
+        Assert.Equal({"Отправлен", "Отправлен"}, archives.Select(Function(a) statuses(a.Name)).ToArray())
+        Assert.Equal({"Не принят", "Обработан"}, archives.Select(Function(a) statuses(a.Name & " after")).ToArray())
     End Sub
 
     ''' <summary>An electronic VBK of a contract (181-И) as the Bank of Russia sends it: the UK, its resident, its
