@@ -317,6 +317,10 @@ Public Class Jobs16_AcceptUkTests
         Dim statuses As New Dictionary(Of String, String)
         Dim stamp = Function(day As String, time As String, d As Date) "<" & day & ">" & d.ToString("dd'/'MM'/'yyyy") & "</" & day & "><" & time & ">" & d.ToString("HH:mm:ss") & "</" & time & ">"
         Dim protocols = gPathProtokol
+        ' A row the journal cannot colour throws while it is drawn: kept here, not shown in a box drawn again and again.
+        Dim drawing As New List(Of Exception)
+        Dim onError As Threading.ThreadExceptionEventHandler = Sub(s, e) drawing.Add(e.Exception)
+        AddHandler Application.ThreadException, onError
         Dim main = MainWindow()
         Try
             gPathProtokol = folder
@@ -324,7 +328,7 @@ Public Class Jobs16_AcceptUkTests
                 answers.Answer(Of FrmXmlDoc_1216_JOURNAL)(
                     Sub(j)
                         For Each r As DataGridViewRow In j.gridARJ.Rows
-                            statuses(CStr(r.Cells("ARJ_FILENAME").Value)) = CStr(r.Cells("ARJ_STATUS").Value)
+                            statuses(CStr(r.Cells("ARJ_FILENAME").Value)) = Convert.ToString(r.Cells("ARJ_STATUS").Value)
                         Next
                         ' The receipts of both archives come in: the first is not accepted, the second's request has its conclusion.
                         Dim sent = archives(0), request = New IO.FileInfo(IO.Path.Combine(folder, requests(1)))
@@ -340,7 +344,7 @@ Public Class Jobs16_AcceptUkTests
                         answers.Yes = False
                         Run(j, "btnLoad_Click")
                         For Each r As DataGridViewRow In j.gridARJ.Rows
-                            statuses(CStr(r.Cells("ARJ_FILENAME").Value) & " after") = CStr(r.Cells("ARJ_STATUS").Value)
+                            statuses(CStr(r.Cells("ARJ_FILENAME").Value) & " after") = Convert.ToString(r.Cells("ARJ_STATUS").Value)
                         Next
                     End Sub)
                 answers.Answer(Of FrmXmlDoc_1216_KVITOK)(
@@ -371,9 +375,11 @@ Public Class Jobs16_AcceptUkTests
             End Using
         Finally
             CloseMainWindow()
+            RemoveHandler Application.ThreadException, onError
             gPathProtokol = protocols
             IO.Directory.Delete(folder, True)
         End Try
+        Assert.Empty(drawing)
         Assert.Equal({"Отправлен", "Отправлен"}, archives.Select(Function(a) statuses(a.Name)).ToArray())
         Assert.Equal({"Не принят", "Обработан"}, archives.Select(Function(a) statuses(a.Name & " after")).ToArray())
     End Sub
