@@ -2613,7 +2613,7 @@ Public Class SqlStore
     ''' of the version @DOG_NPP (0: all), @TYPE 1 those written off to a UK, 2 the others. UK_OPLATA_SELECT: a UK's payments,
     ''' OPLATA rows (OPLATA_TYPE 0) and those of its VBK, OPLATA_VBK rows (OPLATA_TYPE 1, OPL_ID their OPL_VBK_ID); CRP_VBK_OPLATA_138
     ''' (a credit VBK's operations) the same, those up to @D_CALC, by date. UK_PD_SELECT: a UK's PD so, SPR_CONFIRM rows (PD_TYPE 0)
-    ''' and SPR_CONFIRM_VBK rows (PD_TYPE 1, PD_ID their PD_VBK_ID).</summary>
+    ''' and SPR_CONFIRM_VBK rows (PD_TYPE 1, PD_ID their PD_VBK_ID), each of its subsection of section III.</summary>
     Private Function PaymentsOf(name As String, args As List(Of SqlArg)) As CallResult
         Dim passed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
         For Each a In args
@@ -2658,6 +2658,13 @@ Public Class SqlStore
                                                If(f.Item1 = 1 AndAlso c.Equals(id, StringComparison.OrdinalIgnoreCase), Cell(f.Item2, vbkId),
                                                If(TypeOf Cell(f.Item2, c) Is DBNull, Computed(c, f.Item2), Cell(f.Item2, c))))).ToArray())
         Next
+        ' A PD's subsection of section III as its card keeps it ('2' III.II; '1' or, from a card that does not ask, none: III.I).
+        Dim part = cols.FindIndex(Function(c) c.Equals("PR_N_RAZDEL_VBK", StringComparison.OrdinalIgnoreCase))
+        If pds AndAlso part >= 0 Then
+            For Each row In rs.Rows.Where(Function(x) TdsType.ToText(x(part)).Trim() = "")
+                row(part) = "1"
+            Next
+        End If
         Dim res As New CallResult()
         res.Sets.Add(rs)
         Return res

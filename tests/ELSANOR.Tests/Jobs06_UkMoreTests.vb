@@ -297,6 +297,7 @@ Public Class Jobs06_UkMoreTests
 
     <Fact>
     Public Sub DocumentFromATransferredVBK_IsAddedToSectionIII() ' 6.6
+        Dim listed As String() = Nothing
         Using jobs As New DocumentJobs(db)
             Dim a = Registered(jobs, "24020001/1481/0000/1/1")
             Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
@@ -322,8 +323,12 @@ Public Class Jobs06_UkMoreTests
                                                    If Not document.IsDisposed Then document.Close()
                                                End Sub)
                                            DocumentJobs.Handler(card, "mnuOtherBank_Click", card, EventArgs.Empty)
+                                           ' The card's PD grid lists it, as a PD of a transferred VBK (PD_TYPE 1).
+                                           listed = CType(Field(card, "gridPD"), DataGridView).Rows.Cast(Of DataGridViewRow).
+                                               Select(Function(r) CStr(CType(r.DataBoundItem, DataRowView)("PD_TYPE")) & " " & CStr(CType(r.DataBoundItem, DataRowView)("N_GTD"))).ToArray()
                                        End Sub), DialogResult.Yes)
 
+            Assert.Equal({"1 А-1"}, listed)
             Assert.Equal("Подтверждающий документ добавлен.", jobs.Messages.Last())
             Dim added = jobs.Rows("SPR_CONFIRM_VBK_SELECT", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a).Rows.Cast(Of DataRow).Single()
             Assert.Equal("02_3", CStr(added("KODD")).Trim())

@@ -206,6 +206,40 @@ Public Class Jobs16_DistributionTests
         End Try
     End Sub
 
+    ' 16.23 Distribution of a UK's payment (it names the UK, whose number the window reads) over the UK's PD: the window
+    ' shows the payment's remainder, and «Распределить» automatically puts 300 of it onto the PD, leaving 200.
+    <Fact>
+    Public Sub DistributePayment_OfAUkReadsItsUkAndRemainder()
+        Dim name As String = Nothing
+        Dim ids = NewUkWithPdAndPayment("Платёж УК", "26010023/1000/0000/1/1", name)
+        Dim main = MainWindow()
+        Try
+            Dim before As String = Nothing, left As String = Nothing
+            Using answers = New ModalAnswers()
+                answers.Answer(Of FrmRaspOplata)(
+                    Sub(f)
+                        f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(name)
+                        f.gridOplata.CurrentCell = f.gridOplata.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("OPL_ID").Value) = ids(2)).Cells("OPL_ID")
+                        Run(f, "btnRaspPD_Click")
+                    End Sub)
+                answers.Answer(Of FrmRaspOplataSPR_CONFIRM)(
+                    Sub(f)
+                        before = f.TxtRasp_SUMK_Ostatok.Text
+                        f.gridAutoN.ChooseRow(f.gridAutoN.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("AN_PD_ID").Value) = ids(1)).Index, True)
+                        Run(f, "btnAutoRasp_Click")
+                        left = f.TxtRasp_SUMK_Ostatok.Text
+                    End Sub)
+                Run(main, "mnuRaspredOplata_Click")
+                Assert.True(answers.Texts.Count = 1, String.Join(" | ", answers.Texts))
+                Assert.Contains("успешно обработано : 1", answers.Texts(0))
+            End Using
+            Assert.Equal(500D, CDec(before))
+            Assert.Equal(200D, CDec(left))
+        Finally
+            CloseMainWindow()
+        End Try
+    End Sub
+
     ' 16.25 Mass distribution of PD over payments for one client: each kind checked (export of goods, import of
     ' services, the others cleared) is distributed by its own procedure, in the form's order, and reported finished;
     ' the kinds left unchecked are not run. (Which PD go onto which payments is the database's rule, not the program's.)
