@@ -115,6 +115,16 @@ Public Class SqlStore
             If name = "GTD_INSERT" Then Return GtdInsert(args)
             If name = "U172_INFO_CHECK_COMPLIANCE" Then Return GasPaymentCheck(args)
             If name = "PS_LIST_SALDO" Then Return SaldoList(args)
+            If name.EndsWith("_CLEAR") Then Return Cleared(name.Substring(0, name.Length - "_CLEAR".Length), args)
+            If name = "RESIDENTS_GROUP_DELETE" Then Cleared("RESIDENTS_GROUPS", args)
+            If name = "RESIDENTS_DELETE" AndAlso ClientInUse(args) IsNot Nothing Then Return ClientInUse(args)
+            If name = "SPR_CONFIRM_DELETE" Then Return DeleteCertificate(args)
+            ' DOGOVOR_SELECT_NO_UK (11.37) lists the client's contracts no UK is registered on, as the contract list's «без УК» (@FLAG_UK 0).
+            If name = "DOGOVOR_SELECT_NO_UK" Then args.Add(New SqlArg With {.Name = "FLAG_UK", .Value = 0})
+            ' DOGOVOR_SELECT_LIST_OPLATA_ALL (the contract report of 11.37) answers all the contract's payments.
+            If name = "DOGOVOR_SELECT_LIST_OPLATA_ALL" Then Return PaymentsOf("DOGOVOR_SELECT_LIST_OPLATA", args)
+            ' VK_INFORMER_SELECT's second set (D_FINISH, read as the analysis time) is the finish of the bank's last analysis.
+            If name = "VK_INFORMER_SELECT" Then args.Add(New SqlArg With {.Name = "D_FINISH", .Value = LastAnalysis(args)})
             If name = "DOGOVOR_SELECT_LIST_OPLATA" OrElse name = "UK_OPLATA_SELECT" OrElse name = "CRP_VBK_OPLATA_138" Then Return PaymentsOf(name, args)
             If name = "GTD_KVIT_SELECT" OrElse name = "STAT_KVIT_SELECT" Then Return FtsReceipts(name, args)
             If name.EndsWith("_LOG_USERS_SELECT") Then Return LogUsers(name.Substring(0, name.Length - "_USERS_SELECT".Length), args)
@@ -129,6 +139,8 @@ Public Class SqlStore
             If name = "F664_4_PERIOD_CALC_R1" Then Return PeriodSectionI(args, False)
             If name = "F664_4_CALC_R1" Then FixedReport(args) : PeriodSectionI(args, True)
             ' A VBK logged as sent to the Bank of Russia is stamped with the time it was logged.
+            ' A notice logged in a journal of letters and notices (UVED_*_LOG_INSERT) is stamped with the time it is made when its generator passes none.
+            If name.StartsWith("UVED_") AndAlso name.EndsWith("_LOG_INSERT") AndAlso Not args.Any(Function(a) a.Name.Equals("DATE_MAKE", StringComparison.OrdinalIgnoreCase)) Then args.Add(New SqlArg With {.Name = "DATE_MAKE", .Value = Now})
             If name = "SEND_LOG_VBK_4212U_INSERT" AndAlso Not args.Any(Function(a) a.Name.Equals("D_SEND", StringComparison.OrdinalIgnoreCase)) Then args.Add(New SqlArg With {.Name = "D_SEND", .Value = Now})
             If name.StartsWith("XML_VBK_") AndAlso Not name.StartsWith("XML_VBK_ZAPROS") AndAlso (name.EndsWith("_INSERT") OrElse name = "XML_VBK_UPDATE") Then name = VbkSections(name, args)
             Dim formed = FormedReport(name, args)
@@ -1671,7 +1683,7 @@ Public Class SqlStore
     End Function
 
     ''' <summary>PS_LIST_SALDO: the bank's UK of the clients the user marked for the saldo report (TUNER_REPORTS, report
-    ''' PS_SALDO, as its form saves them), of the currency @KVALK when given, with the client's name; the settlement sums
+    ''' PS_SALDO, as its form saves them), of the currency @KVALK when given (NULL: all currencies), with the client's name; the settlement sums
     ''' (SUM_*) are the database's own figures and stay NULL.</summary>
     Private Function SaldoList(args As List(Of SqlArg)) As CallResult
         Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
@@ -1686,7 +1698,7 @@ Public Class SqlStore
         Dim rs As New ResultSet()
         rs.Columns.AddRange(procs("PS_LIST_SALDO").Sets(0))
         For Each r In uk.Rows.Where(Function(x) (TypeOf Cell(x, "BANK_ID") Is DBNull OrElse Normal(Cell(x, "BANK_ID")) = bank) AndAlso marked.Contains(Normal(Cell(x, "RESIDENT_ID"))) AndAlso
-                                        (Not passed.ContainsKey("KVALK") OrElse Normal(Value(x, "KVALK")) = Normal(passed("KVALK"))))
+                                        (Not passed.ContainsKey("KVALK") OrElse TypeOf passed("KVALK") Is DBNull OrElse Normal(Value(x, "KVALK")) = Normal(passed("KVALK"))))
             Dim client = If(clients Is Nothing, Nothing, clients.Rows.FirstOrDefault(Function(c) Normal(Cell(c, "RESIDENT_ID")) = Normal(Cell(r, "RESIDENT_ID"))))
             rs.Rows.Add(rs.Columns.Select(Function(c) If(c.StartsWith("SUM_"), DBNull.Value, If(c = "NAMER" AndAlso client IsNot Nothing, Cell(client, c), Value(r, c)))).ToArray())
         Next
@@ -1771,6 +1783,76 @@ Public Class SqlStore
         res.Outputs("INFO_RESULT_DETAILS") = "Зачислено платежей по УК: " & counted.Count &
             String.Concat(counted.Select(Function(r) vbCrLf & TdsType.ToText(Cell(r, "N_REFER")).Trim() & " " & Amount(Cell(r, "SUMK")).ToString("0.00", CultureInfo.InvariantCulture) & " " & TdsType.ToText(Cell(r, "VALK")).Trim()))
         Return res
+    End Function
+
+    ''' <summary>A *_CLEAR procedure (RESIDENTS_GROUPS_CLEAR: a group's members before those chosen are written again;
+    ''' VK_INF_TUNER_CLEAR: the user's informer filter before it is saved again) removes the rows of its table that hold
+    ''' every passed value that is one of its columns (@UID where the rows keep whose they are); RESIDENTS_GROUP_DELETE so
+    ''' removes the deleted group's members.</summary>
+    Private Function Cleared(tableName As String, args As List(Of SqlArg)) As CallResult
+        Dim t As Table = Nothing
+        If tables.TryGetValue(tableName, t) Then
+            Dim given = args.Where(Function(a) Not a.Name.StartsWith("#") AndAlso Not IsStatus(a.Name) AndAlso t.Columns.Contains(a.Name, StringComparer.OrdinalIgnoreCase)).ToList()
+            If given.Count > 0 AndAlso t.Rows.RemoveAll(Function(r) given.All(Function(a) Normal(Cell(r, a.Name)) = Normal(a.Value))) > 0 Then Save()
+        End If
+        Return StatusAnswer(0)
+    End Function
+
+    ''' <summary>RESIDENTS_DELETE refuses a client that still has records of its own (FrmMDI_RESIDENTS.Delete's codes): UK (PS)
+    ''' 400, PD (SPR_CONFIRM) 410, currency operations (SPR_VAL_OPR) 420, certificates of RUB receipts (SPR_RUB) 430, payments
+    ''' (OPLATA) 450, contracts (DOGOVOR) 470, the first found; Nothing when there are none (the client is deleted).</summary>
+    Private Function ClientInUse(args As List(Of SqlArg)) As CallResult
+        Dim client = args.FirstOrDefault(Function(a) a.Name.Equals("RESIDENT_ID", StringComparison.OrdinalIgnoreCase))
+        Dim bank = args.FirstOrDefault(Function(a) a.Name.Equals("BANK_ID", StringComparison.OrdinalIgnoreCase))
+        If client Is Nothing Then Return Nothing
+        For Each register In {Tuple.Create("PS", 400), Tuple.Create("SPR_CONFIRM", 410), Tuple.Create("SPR_VAL_OPR", 420), Tuple.Create("SPR_RUB", 430),
+                              Tuple.Create("OPLATA", 450), Tuple.Create("DOGOVOR", 470)}
+            Dim t As Table = Nothing
+            If tables.TryGetValue(register.Item1, t) AndAlso t.Rows.Any(Function(r) Normal(Cell(r, "RESIDENT_ID")) = Normal(client.Value) AndAlso
+                                                                         (bank Is Nothing OrElse TypeOf Cell(r, "BANK_ID") Is DBNull OrElse Normal(Cell(r, "BANK_ID")) = Normal(bank.Value))) Then
+                Dim refused = StatusAnswer(register.Item2)
+                refused.Status = register.Item2
+                Return refused
+            End If
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>SPR_CONFIRM_DELETE: the PD of the certificate (the rows of every passed *_ID: @SPR_ID of the client's @PS_ID)
+    ''' are deleted, but a PD that came from a DT received from the FTS (its GTD_ID, as SPR_CONFIRM_INSERT_FROM_GTD keeps it)
+    ''' only leaves the certificate (SPR_ID and NPP cleared); those are counted in @EXCLUDE_DT_COUNT.</summary>
+    Private Function DeleteCertificate(args As List(Of SqlArg)) As CallResult
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#") AndAlso Not IsStatus(a.Name)).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim t As Table = Nothing
+        Dim kept = 0
+        If tables.TryGetValue("SPR_CONFIRM", t) Then
+            Dim own = t.Rows.Where(Function(r) IsKeyRow(r, passed, Nothing)).ToList()
+            For Each r In own
+                Dim fromDt = Cell(r, "GTD_ID")
+                If TypeOf fromDt Is DBNull OrElse TdsType.ToText(fromDt).Trim() = "" OrElse Normal(fromDt) = "0" Then
+                    t.Rows.Remove(r)
+                Else
+                    r("SPR_ID") = DBNull.Value
+                    r("NPP") = DBNull.Value
+                    kept += 1
+                End If
+            Next
+            If own.Count > 0 Then Save() : Audit("SPR_CONFIRM", "DELETE", own(0), passed)
+        End If
+        Dim res = StatusAnswer(0)
+        For Each a In args.Where(Function(x) x.IsOutput)
+            res.Outputs(a.Name) = If(a.Name.Equals("EXCLUDE_DT_COUNT", StringComparison.OrdinalIgnoreCase), kept, 0)
+        Next
+        Return res
+    End Function
+
+    ''' <summary>The finish of the bank's last informer analysis (VK_INFORMER_RUNS), NULL before the first.</summary>
+    Private Function LastAnalysis(args As List(Of SqlArg)) As Object
+        Dim bank = args.FirstOrDefault(Function(a) a.Name.Equals("BANK_ID", StringComparison.OrdinalIgnoreCase))
+        Dim runs As Table = Nothing
+        If bank Is Nothing OrElse Not tables.TryGetValue("VK_INFORMER_RUNS", runs) Then Return DBNull.Value
+        Dim last = runs.Rows.LastOrDefault(Function(r) Normal(Cell(r, "BANK_ID")) = Normal(bank.Value))
+        Return If(last Is Nothing, DBNull.Value, Cell(last, "D_FINISH"))
     End Function
 
     ''' <summary>The currency-control informer's analysis: VK_INFORMER_UPDATE keeps a record of the run for @BANK_ID (table
@@ -2570,7 +2652,7 @@ Public Class SqlStore
     End Function
 
     ''' <summary>DOGOVOR_SELECT_LIST_OPLATA: the payments (OPLATA) of a contract: those of its DOG_ID or of a UK (PS) on it,
-    ''' of the version @DOG_NPP (0: all), @TYPE 1 those written off to a UK, 2 the others. UK_OPLATA_SELECT: a UK's payments,
+    ''' of the version @DOG_NPP (0 or none: all), @TYPE 1 those written off to a UK, 2 the others (none: all, so _ALL). UK_OPLATA_SELECT: a UK's payments,
     ''' OPLATA rows (OPLATA_TYPE 0) and those of its VBK, OPLATA_VBK rows (OPLATA_TYPE 1, OPL_ID their OPL_VBK_ID); CRP_VBK_OPLATA_138
     ''' (a credit VBK's operations) the same, those up to @D_CALC, by date.</summary>
     Private Function PaymentsOf(name As String, args As List(Of SqlArg)) As CallResult

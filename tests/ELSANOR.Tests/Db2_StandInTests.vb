@@ -43,6 +43,45 @@ Public Class Db2_StandInTests
         Assert.True(nameOpen)
     End Sub
 
+    ' 3.2 Группы Клиентов Банка: a client un-ticked in the group's editor leaves the group (its members are cleared and
+    ' those still chosen written again); the group deleted takes its members with it.
+    <Fact>
+    Public Sub ClientGroups_AClientTakenOutLeavesTheGroup()
+        Dim tag = Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim alfa = SavedClient(db.ConnectionString(), "ООО Альфа " & tag), beta = SavedClient(db.ConnectionString(), "ООО Бета " & tag)
+        Dim members = Function(id As Integer) Rows(db.ConnectionString(), "RESIDENTS_GROUPS_SELECT", "@GROUP_ID", id).Rows.Cast(Of DataRow).Select(Function(r) CInt(r("RESIDENT_ID"))).ToArray()
+        Dim group = 0
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmEDIT_GROUP)(
+                Sub(f)
+                    Dim row = Function(id As Integer) f.gridResidents.GetFirstRowIndex(New PrimaryKey From {{"RESIDENT_ID", id}}, 0)
+                    If f.tbGROUP_NAME.Text = "" Then
+                        f.tbGROUP_NAME.Text = "Состав " & tag
+                        f.gridResidents.ChooseRow(row(alfa), True)
+                        f.gridResidents.ChooseRow(row(beta), True)
+                    Else
+                        f.gridResidents.ChooseRow(row(alfa), False)
+                    End If
+                    f.btnSave.PerformClick()
+                End Sub)
+                Run(main, "mnuGroups_Click")
+                Dim register = DirectCast(main.GetMDIForm(MDI.MDIForm.Groups), MDI.IMDI)
+                register.Add()
+                group = CInt(Rows(db.ConnectionString(), "RESIDENTS_GROUP_SELECT_181").Rows.Cast(Of DataRow).Single(Function(r) CStr(r("GROUP_NAME")) = "Состав " & tag)("GROUP_ID"))
+                Assert.Equal({alfa, beta}, members(group).OrderBy(Function(x) x).ToArray())
+                register.Edit()
+                Assert.Equal({beta}, members(group))
+                answers.Yes = True
+                register.Delete()
+            End Using
+        Finally
+            CloseMainWindow()
+        End Try
+        Assert.Empty(Rows(db.ConnectionString(), "RESIDENTS_GROUP_SELECT_181").Rows.Cast(Of DataRow).Where(Function(r) CInt(r("GROUP_ID")) = group))
+        Assert.Empty(members(group))
+    End Sub
+
     ' 3.8 Счета в Банках-нерезидентах: an account added from the list is edited from it; the new bank name is saved.
     <Fact>
     Public Sub ForeignAccounts_EditedAfterTheyAreAdded()

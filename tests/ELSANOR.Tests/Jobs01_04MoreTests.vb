@@ -237,6 +237,20 @@ Public Class Jobs01_04MoreTests
         Assert.DoesNotContain(second, left)
     End Sub
 
+    ' 3.4 «Удалить» of a client that still has a contract (entered in its card) is refused with the program's message; the
+    ' client stays.
+    <Fact>
+    Public Sub DeleteClient_WithAContractIsRefused()
+        Using jobs As New DocumentJobs(db)
+            jobs.AddContract("К-Удал")
+            Dim register = jobs.Open(Of FrmMDI_RESIDENTS)(MDI.MDIForm.Residents)
+            register.GridResidents.SetCurrentRow(New PrimaryKey From {{"RESIDENT_ID", jobs.ResidentID}})
+            jobs.Answering(Sub() register.Delete(), DialogResult.Yes, DialogResult.OK)
+            Assert.Contains(jobs.Messages, Function(t) t.Contains("Cуществуют записи о контрактах (договорах), оформленных на данного Клиента"))
+            Assert.Contains(jobs.ResidentID, Rows(db.ConnectionString(), "RESIDENTS_SELECT").Rows.Cast(Of DataRow).Select(Function(r) CInt(r("RESIDENT_ID"))))
+        End Using
+    End Sub
+
     ' 4.3 «Авторизовать» on the actions toolbar authorises the current payment.
     <Fact>
     Public Sub Authorise_FromTheToolbar()

@@ -89,6 +89,56 @@ Public Class Jobs09_ConfirmingDocumentsTests
         End Using
     End Sub
 
+    ' 9.8 «Удалить» of an SPD holding the PD of a DT received from the FTS (made from the DT by the FTS loader and taken
+    ' into the SPD from the card's list of DT): the SPD goes, that PD stays outside it, and the program says so.
+    <Fact>
+    Public Sub DeleteCertificate_DetachesThePDOfADTReceivedFromTheFTS()
+        Using jobs As New DocumentJobs(db)
+            Dim ps = jobs.RegisterUK()
+            ' The PD as the FTS loader (FrmGTD_ES, SPR_CONFIRM_INSERT_FROM_GTD) makes it from a DT received for the UK.
+            Dim fromDt = jobs.Insert("SPR_CONFIRM_INSERT_FROM_GTD", "@PD_ID", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", ps, "@GTD_ID", "GTD-" & Guid.NewGuid().ToString("N").Substring(0, 8),
+                                     "@ND", "10702010/010524/0001234", "@N_PC", jobs.Rows("PS_SELECT_BY_ID", "@PS_ID", ps).Rows(0)("N_PS"), "@G011", "ИМ", "@G0121", "40",
+                                     "@G221", "840", "@G222", 10D, "@GD0", "20240501", "@UID", BCCAS.Current.User.UID, "@PD_VBK_ID", 0, "@PD_NEW_ID", 0)
+            Dim frm = jobs.Open(Of FrmMDI_SPD)(MDI.MDIForm.SPD)
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmGTD_ListView)(
+                    Sub(list)
+                        list.gvDocs.CurrentCell = list.gvDocs.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PD_ID").Value) = fromDt).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+                        list.btnSelect.PerformClick()
+                    End Sub)
+                answers.Answer(Of FrmSPR_CONFIRMD_181I)(
+                    Sub(d)
+                        d.cmbUK.SelectedValue = ps
+                        DocumentJobs.Handler(d, "btnSelect_Click", d, EventArgs.Empty)
+                        d.tbD_PRED.Text = "02.05.2024"
+                        d.tbD_DOC.Text = "01.05.2024"
+                        d.tbN_GTD.Text = "10702010/010524/0001234"
+                        d.cmbKODD.SelectedIndex = d.cmbKODD.FindString("01_3")
+                        d.cmbPRIZ_POST.SelectedIndex = 0
+                        d.cmbKODS.SelectedIndex = d.cmbKODS.FindString("276")
+                        d.cmbVALP.Text = "840"
+                        d.tbSUMP.Text = "10"
+                        d.cmbVALK.Text = "840"
+                        d.tbSUMK.Text = "10"
+                        d.cmdAdd.PerformClick()
+                    End Sub)
+                frm.Add("2")
+                Assert.True(answers.Texts.Any(Function(t) t.Contains("изменён")), String.Join(" | ", answers.Texts))
+            End Using
+            Dim spd = jobs.Rows("SPR_CONFIRM_SELECT_BY_ID", "@PD_ID", fromDt).Rows(0)("SPR_ID")
+            Assert.False(IsDBNull(spd))
+            frm = jobs.Open(Of FrmMDI_SPD)(MDI.MDIForm.SPD)
+            CType(frm.GridSPD, DataGridView).CurrentCell = CType(frm.GridSPD, DataGridView).Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("SPR_ID").Value) = CInt(spd)).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+            jobs.Answering(Sub() frm.Delete(), DialogResult.Yes, DialogResult.OK)
+
+            Assert.Contains(jobs.Messages, Function(t) t.Contains("Одна ДТ, полученная из ФТС России, была исключена из СПД"))
+            Dim kept = jobs.Rows("SPR_CONFIRM_SELECT_BY_ID", "@PD_ID", fromDt).Rows
+            Assert.Equal(1, kept.Count)
+            Assert.True(IsDBNull(kept(0)("SPR_ID")))
+            Assert.Empty(Listed(frm.GridSPD, "SPR_ID"))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub ConfirmingDocumentTotals_SumPerCurrencyLeavingOutDocumentsNotCounted() ' 9.10
         Using jobs As New DocumentJobs(db)

@@ -366,6 +366,39 @@ Public Class Jobs11_CalcReportsTests
         Assert.Contains("НК-2026/5", shown)
     End Sub
 
+    ' 11.37 The contracts offered are those without a UK (one registered is left out); the report's payments are the
+    ' contract's payments.
+    <Fact>
+    Public Sub UnregisteredContractReport_OffersContractsWithoutUkAndListsTheirPayments()
+        Dim tag = Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim client = SavedClient(db.ConnectionString(), "ООО «Без УК " & tag & "»")
+        Dim registered = Contract(client, "1", "УК-" & tag), free = Contract(client, "1", "НК-" & tag)
+        Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@NAMEB_OFORM", "АО «Банк»", "@D_PS", #3/10/2026#, "@N_PS", "26030010/1481/0000/1/1",
+               "@NAMER", "ООО «Без УК " & tag & "»", "@DOG_ID", registered("DOG_ID"), "@DOG_NPP", registered("DOG_NPP"))
+        Payment(client, "@KODOP", "10100", "@SUMP", 50D, "@D_REFER", #3/20/2026#, "@N_REFER", "ПП-" & tag, "@DOG_ID", free("DOG_ID"), "@DOG_NPP", free("DOG_NPP"))
+        Dim offered As String() = Nothing
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers().Answer(Of FrmDOGOVOR_NOUK_REPORT)(
+            Sub(f)
+                Pick(f.cmbResidents, "ООО «Без УК " & tag & "»")
+                offered = f.cmbDOG.Items.Cast(Of Object).Select(Function(x) x.ToString()).ToArray()
+                Pick(f.cmbDOG, "НК-" & tag)
+                f.BtnRun.PerformClick()
+            End Sub)
+            Try
+                Run(main, "mnuReportDOG_Click")
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.True(answers.Texts.Count = 0, String.Join(" | ", answers.Texts))
+        End Using
+        Dim shown = ShownText()
+        CloseViewers()
+        Assert.DoesNotContain(offered, Function(x) x.Contains("УК-" & tag))
+        Dim payments = shown.Substring(shown.IndexOf("--- Информация о платежах ---", StringComparison.Ordinal))
+        Assert.Contains("ПП-" & tag, payments.Substring(0, If(payments.IndexOf("--- ", 4, StringComparison.Ordinal) < 0, payments.Length, payments.IndexOf("--- ", 4, StringComparison.Ordinal))))
+    End Sub
+
     ' 11.4 0409664 opening balances: the balances form for the month (as «Заполнить остатки на начало отчётного
     ' периода» of the 0409664 forms opens it), «Добавить» a currency's balance; it is saved for that month and listed.
     <Fact>

@@ -252,6 +252,25 @@ Public Class Jobs11_ReportsTests
         Assert.DoesNotContain(cells, Function(c) c.StartsWith("2503") AndAlso c.EndsWith("/1000/0000/1/2"))
     End Sub
 
+    ' 11.32 in the window with «все валюты» (no currency chosen): the ticked client's UK on a contract in USD is in the report.
+    <Fact>
+    Public Sub SaldoByUK_AllCurrenciesShowsAUKInUSD()
+        Dim tag = Guid.NewGuid().ToString("N").Substring(0, 4)
+        Dim client = SavedClient("ООО «Сальдо USD " & tag & "»")
+        Dim contract = Saved("DOGOVOR_INSERT", "@RESIDENT_ID", client, "@VID_KONTR", "1", "@PARTNER_ID", Partner(client, "Buyer Ltd"), "@N_KONTR", "S-" & tag,
+                             "@D_KONTR", #1/10/2025#, "@KVALK", "840", "@SUMK", 1000D, "@D_END", #12/31/2026#, "@UID", BCCAS.Current.User.UID,
+                             "@DOG_ID_ORIGINAL", 0, "@DOG_ID", 0, "@DOG_NPP", 0, "@RC", 0)
+        Dim nPS = "2503" & tag.GetHashCode().ToString("0000").Substring(0, 4) & "/1000/0000/1/3"
+        Insert("UK_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", nPS, "@D_PS", #3/1/2025#, "@NAMER", "ООО «Сальдо USD " & tag & "»",
+               "@DOG_ID", contract("DOG_ID"), "@DOG_NPP", contract("DOG_NPP"))
+        Dim form As New FrmPS_SALDO()
+        Dim text = Run(form, Sub()
+                                 Dim list = Field(Of CheckedListBox)(form, "chkListResidents")
+                                 list.SetItemChecked(list.Items.Cast(Of Object).ToList().FindIndex(Function(x) x.ToString().Contains("ООО «Сальдо USD " & tag & "»")), True)
+                             End Sub, "btnPrint_Click")
+        Assert.Contains(nPS, text)
+    End Sub
+
     ' 11.34 Principal debt by registered credit agreements.
     <Fact>
     Public Sub DebtByUK_ShowsTheReport()

@@ -66,9 +66,14 @@ Public Class Jobs12_MoreTests
     End Sub
 
     ' 12.1 Информер валютного контроля → «Выполнить анализ документов ВК»: confirmed twice, the analysis runs; asked
-    ' again, the question tells when the last analysis ran.
+    ' again, the question tells when the last analysis ran, and the window shows its time.
     <Fact>
     Public Sub Informer_RunsTheAnalysisAndTellsWhenItLastRan()
+        ' A message of the analysis (seeded as in Informer_ListsAMessageAndHidesIt), so the list is not empty after it and
+        ' the program does not offer to change the user's filter.
+        Rows(db.ConnectionString(), "VK_INFORMER_INSERT", "@INF_ID", 8000 + New Random().Next(999), "@RESIDENT_ID", SavedClient(db.ConnectionString(), "ООО «Анализ»"),
+             "@MSG_TYPE", 2, "@DESCRIPTION", "Истекла дата", "@DOC_TYPE", "PS", "@STATUS", False)
+        Dim shown As String = Nothing
         Dim main = MainWindow()
         Try
             Using answers = New ModalAnswers With {.Yes = True}
@@ -81,6 +86,7 @@ Public Class Jobs12_MoreTests
                                 Application.DoEvents()
                             End While
                         Next
+                        shown = f.lbD_DETECTION.Text
                     End Sub)
                 Run(main, "mnuInfOpen_Click")
                 Dim asked = answers.Texts.Where(Function(t) t.Contains("запустить процедуру анализа")).ToList()
@@ -88,6 +94,7 @@ Public Class Jobs12_MoreTests
                 Assert.Contains("не производился", asked(0))
                 Assert.Contains("Последний анализ документов валютного контроля был выполнен " & Date.Today.ToString("dd.MM.yyyy"), asked(1))
                 Assert.Equal(2, answers.Texts.Where(Function(t) t.Contains("Анализ документов валютного контроля выполнен.")).Count())
+                Assert.StartsWith("Дата и время выполнения анализа: " & Date.Today.ToString("dd.MM.yyyy"), shown)
             End Using
         Finally
             CloseMainWindow()

@@ -109,6 +109,32 @@ Public Class Jobs12_ToDoTests
         Assert.Equal(0, Rows(db.ConnectionString(), "UVED_RUB_LOG_SELECT").Rows.Count)
     End Sub
 
+    ' 12.23 Журнал формирования уведомлений о поступлении валюты РФ: «Удалить» deletes the current row, a notice logged as
+    ' its generator logs it (the time it was made is the database's).
+    <Fact>
+    Public Sub NoticeJournal_DeletesTheCurrentRow()
+        Dim client = SavedClient(db.ConnectionString(), "ООО «Журнал строка»")
+        Dim payment = Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@NPP", 1, "@DIRECTION", 1, "@KODOP", "10100",
+                             "@VALP", "643", "@SUMP", 100D, "@D_REFER", Date.Today, "@N_REFER", "ПП-2", "@PRIZ_138", "2")
+        Rows(db.ConnectionString(), "UVED_RUB_LOG_INSERT", "@RESIDENT_ID", client, "@OPL_ID", payment, "@UID", BCCAS.Current.User.UID,
+             "@PRINT_FLAG", 1, "@FILE_FLAG", DBNull.Value, "@FILE_NAME", "uved.doc", "@RC", 0)
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers With {.Yes = True}
+            answers.Answer(Of FrmUVED_RUB_LOG)(
+                Sub(f)
+                    f.GridDoc.CurrentCell = f.GridDoc.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("OPL_ID").Value) = payment).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+                    f.BtnDel.PerformClick()
+                End Sub)
+            Try
+                Run(main, "MnuUvedArrValRUBLOG_Click")
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.Contains(answers.Texts, Function(t) t.Contains("Изменения внесены в базу данных."))
+        End Using
+        Assert.Empty(Rows(db.ConnectionString(), "UVED_RUB_LOG_SELECT").Rows.Cast(Of DataRow).Where(Function(r) CInt(r("OPL_ID")) = payment))
+    End Sub
+
     ' 12.24 Настройка имени файла уведомления: the saved free text goes to the settings file.
     <Fact>
     Public Sub NoticeFileNameTuner_SavesToTheSettingsFile()
