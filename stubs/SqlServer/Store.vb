@@ -2172,6 +2172,9 @@ Public Class SqlStore
         ' its text yyyyMMdd [HH:mm[:ss]] (FrmGTD_ES, a literal of STAT_INSERT) or dd.MM.yyyy HH:mm[:ss] (FrmSTAT_ES) is kept as a date.
         If TypeOf v Is String AndAlso Text.RegularExpressions.Regex.IsMatch(column, "^(D_.*|.*_D_.*|.*DATE.*|DKOR|GD\d|UPD_.*)$", Text.RegularExpressions.RegexOptions.IgnoreCase) AndAlso
            Text.RegularExpressions.Regex.IsMatch(DirectCast(v, String).Trim(), "^(\d{8}( \d{2}:\d{2}(:\d{2})?)?|\d{2}\.\d{2}\.\d{4} \d{2}:\d{2}(:\d{2})?)$") Then Return TdsType.ToDate(DirectCast(v, String).Trim())
+        ' A receipt's file (REPLY, varbinary) passed as its text (the 788-П receipt loaders read it as windows-1251) is kept
+        ' as the bytes of that text in code page 1251.
+        If TypeOf v Is String AndAlso column.Equals("REPLY", StringComparison.OrdinalIgnoreCase) Then Return Text.Encoding.GetEncoding(1251).GetBytes(DirectCast(v, String))
         Return v
     End Function
 

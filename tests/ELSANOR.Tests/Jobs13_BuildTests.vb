@@ -322,7 +322,8 @@ Public Class Jobs13_BuildTests
 
     ' 13.34 788-П → ФТС → Формирование архивных файлов с электронными сообщениями: the signed message of the folder, named
     ' as the database names it (13.33), is listed, packed into the day's archive in the archive folder and registered
-    ' with it; the protocol opens in notepad.
+    ' with it; the protocol opens in notepad. 13.35: after FTS's receipt on the message is loaded (13.36, which sends it as
+    ' its text), the journal's «Детализация» shows the stored receipt and writes it back.
     <Fact>
     Public Sub CreditingArchive_PacksTheSignedMessages()
         ReadBCCASSET()
@@ -333,12 +334,19 @@ Public Class Jobs13_BuildTests
         Dim before = Rows(db.ConnectionString(), "P788_ES_ARJ_SELECT").Rows.Count
         Dim notepads = Running("notepad.exe")
         Dim main = MainWindow()
-        Dim kept = {Common.gPathToES788P_KA_Secret, Common.gPathToES788P_ARJ, Common.gPathProtokol, gPathTemp}
-        Dim shownRow As String = Nothing
+        Dim kept = {Common.gPathToES788P_KA_Secret, Common.gPathToES788P_ARJ, Common.gPathProtokol, gPathTemp, Common.gPathToES788P_KVIT}
+        Dim shownRow As String = Nothing, stored As String = Nothing, writtenBack As Byte() = Nothing
         Common.gPathToES788P_KA_Secret = signed
         Common.gPathToES788P_ARJ = archives
         Common.gPathProtokol = protocols
         gPathTemp = NewFolder()
+        Common.gPathToES788P_KVIT = NewFolder()
+        ' FTS's receipt on the message, named after it (F…) in the format Frm788P_ES_KVIT parses.
+        Dim receipt = Path.Combine(Common.gPathToES788P_KVIT, "F" & message.Substring(1))
+        File.WriteAllText(receipt, "<?xml version=""1.0"" encoding=""windows-1251""?><KVIT><REZ_ES>принято</REZ_ES>" &
+                          "<DATE_ES>" & Format(Date.Today, "dd/MM/yyyy") & "</DATE_ES><TIME_ES>09:00:00</TIME_ES><DATE_KVIT>" & Format(Date.Today, "dd/MM/yyyy") &
+                          "</DATE_KVIT><TIME_KVIT>15:30:00</TIME_KVIT><SIZE_ES>10</SIZE_ES><OPER>Служба ФТС</OPER><TEL_OPER>1</TEL_OPER></KVIT>", Text.Encoding.GetEncoding(1251))
+        Dim receiptBytes = File.ReadAllBytes(receipt)
         Try
             Using answers = New ModalAnswers().Answer(Of Frm788P_ES_ARJ)(
                 Sub(f)
@@ -354,13 +362,36 @@ Public Class Jobs13_BuildTests
                 Run(main, "mnu788P_ES_Journal_Click")
                 Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("Ошибка"))
             End Using
+            Using answers = New ModalAnswers().Answer(Of Frm788P_ES_KVIT)(Sub(f) f.btnSaveKvitok.PerformClick())
+                Run(main, "mnu788P_ES_Kvit_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Приём квитанций о принятии (непринятии) ЭС осуществлён успешно."))
+            End Using
+            Using answers = New ModalAnswers().
+                Answer(Of Frm788P_ES_JOURNAL)(
+                    Sub(f)
+                        Shown(f, f.GridDoc, f.tbDATE_O, arj)
+                        f.btnEdit.PerformClick()
+                    End Sub).
+                Answer(Of Frm788P_ES_JOURNAL_DETAILS)(
+                    Sub(f)
+                        stored = f.LblImageInDB.Text
+                        Dim temp = CStr(f.GetType().GetField("strFULLNAME_FILE_FROM_DB_TEMP", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
+                        If temp <> "" Then writtenBack = File.ReadAllBytes(temp)
+                    End Sub)
+                Run(main, "mnu788P_ES_Journal_Click")
+                Assert.False(answers.Texts.Any(Function(t) t.Contains("Ошибка")), String.Join(" | ", answers.Texts))
+            End Using
         Finally
             CloseMainWindow()
             Common.gPathToES788P_KA_Secret = kept(0)
             Common.gPathToES788P_ARJ = kept(1)
             Common.gPathProtokol = kept(2)
             gPathTemp = kept(3)
+            Common.gPathToES788P_KVIT = kept(4)
         End Try
+        Assert.Equal("В базе данных есть файл с Квитанцией: " & Path.GetFileName(receipt), stored)
+        ' The window writes back one byte fewer than it holds (the closing zero its own Save adds).
+        Assert.Equal(receiptBytes.Take(receiptBytes.Length - 1), writtenBack)
         Dim archive = Directory.GetFiles(archives).Single()
         Assert.Contains(message, ArjListing(archive))
         Dim journal = Rows(db.ConnectionString(), "P788_ES_ARJ_SELECT").Rows
