@@ -541,10 +541,10 @@ Partial Public Class FrmUK_Credit
             If nameUkItem.Length > 0 Then
 
                 ' When the target tab is not currently in the tab control, the section combo is
-                ' switched to nameUkItem first. nameUkItem must match an "Item" value in the
+                ' switched to nameUkItem first. nameUkItem must match a "Value" (section code) in the
                 ' combo's rows, since First throws when none does.
                 If Not tabs.Contains(tabError) Then
-                    cmbVBKSection.SelectedItem = cmbVBKSection.Items.Cast(Of DataRowView).First(Function(x) x("Item") = nameUkItem)
+                    cmbVBKSection.SelectedItem = cmbVBKSection.Items.Cast(Of DataRowView).First(Function(x) x("Value") = nameUkItem)
                 End If
 
             End If

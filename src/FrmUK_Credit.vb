@@ -67,13 +67,13 @@ Partial Public Class FrmUK_Credit
 #End Region
 #Region "Открытие табов"
     ''' <summary>
-    ''' This dictionary is keyed by Integer, with no instance until one is created. Dictionary.Add
+    ''' This dictionary is keyed by Integer and made with the form. Dictionary.Add
     ''' with a key that is already present throws ArgumentException, while assigning through the
     ''' indexer replaces the stored TabPage. The two behave differently on a repeated key. Entries
     ''' hold references to TabPage objects, so a page kept here stays reachable even after it is
     ''' removed from tabs.
     ''' </summary>
-    Dim currentTabs As Dictionary(Of Integer, TabPage)
+    Dim currentTabs As New Dictionary(Of Integer, TabPage)
 #End Region
 #Region "Fill_TransferType_All_Credit"
     ''' <summary>

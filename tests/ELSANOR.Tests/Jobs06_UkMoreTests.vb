@@ -189,11 +189,12 @@ Public Class Jobs06_UkMoreTests
     End Sub
 
     <Fact>
-    Public Sub RegisterCreditAgreement_SavesTheNewUKWithItsGeneratedNumber() ' 6.3
+    Public Sub RegisterCreditAgreement_AfterItsCheckSavesTheNewUKWithItsGeneratedNumber() ' 6.3
         Using jobs As New DocumentJobs(db)
             jobs.Rows("RESIDENTS_UPDATE", "@RESIDENT_ID", jobs.ResidentID, "@TYPE", "U", "@DGR", New Date(2010, 1, 15), "@OGRN", "1027700000001", "@INN", "7700000001", "@KPP", "770001001")
             Dim dog = jobs.AddContract("КД-1", credit:=True)
             Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+            Dim section As Object = Nothing
 
             jobs.Driving(Of FrmUK_Credit)(Sub() frm.Add(False),
                 Sub(card) OnCard(card, Sub()
@@ -201,14 +202,19 @@ Public Class Jobs06_UkMoreTests
                                            code.SelectedIndex = code.FindString("5")
                                            Dim resident = CType(Field(card, "cmbPR_RES"), ComboBox)
                                            resident.SelectedIndex = resident.FindString("1")
+                                           WhenOpen(Of FrmDogovorSelection)(Sub(f) DocumentJobs.Handler(f, "btnSelect_Click", f, EventArgs.Empty))
+                                           DocumentJobs.Handler(card, "btnDogovorSelect_Click", card, EventArgs.Empty)
+                                           ' Saved first without the way the documents came: refused on its section, which the card shows.
+                                           DocumentJobs.Handler(card, "btnSave_Click", card, EventArgs.Empty)
+                                           section = CType(Field(card, "cmbVBKSection"), ComboBox).SelectedValue
                                            Dim way = CType(Field(card, "cmbTYPE_DOC_PRED"), ComboBox)
                                            way.SelectedIndex = way.FindString("2")
                                            Field(card, "tbDATE_DOC_PRED").Text = Common.gBaseDate.ToString("dd.MM.yyyy")
-                                           WhenOpen(Of FrmDogovorSelection)(Sub(f) DocumentJobs.Handler(f, "btnSelect_Click", f, EventArgs.Empty))
-                                           DocumentJobs.Handler(card, "btnDogovorSelect_Click", card, EventArgs.Empty)
                                            DocumentJobs.Handler(card, "btnSave_Click", card, EventArgs.Empty)
                                        End Sub), DialogResult.Yes)
 
+            Assert.StartsWith("Укажите способ и дату представления резидентом документов", jobs.Messages.First())
+            Assert.Equal("DOP", section)
             Assert.Equal("Информация о постановке на учёт кредитного договора добавлена в базу данных.", jobs.Messages.Last())
             ' The card's check of the norms ran (PS_CHECK_VIOLATIONS).
             Assert.DoesNotContain(jobs.Messages, Function(m) m.Contains("PS_CHECK_VIOLATIONS"))
