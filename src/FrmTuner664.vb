@@ -184,6 +184,9 @@ Public Class FrmTuner664
                 FGrid.CurrentRowIndex = 0
                 FGrid.Select(0)
             End If
+            ' An empty list is not tabbed into, so the window opens on its buttons (Mono's DataGrid fails to take
+            ' the focus with no rows).
+            FGrid.TabStop = Count_664_TUNER > 0
 
         Catch ex As Exception
             MsgError("Ошибка чтения информации из таблицы F664_TUNER." + Chr(13) + Chr(10) + ex.ToString, "Сообщение об ошибке")

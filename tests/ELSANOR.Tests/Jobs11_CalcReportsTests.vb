@@ -366,12 +366,11 @@ Public Class Jobs11_CalcReportsTests
         Assert.Contains("НК-2026/5", shown)
     End Sub
 
-    ' 11.4 0409664 opening balances: the balances form for the month (as «Заполнить остатки на начало отчётного
-    ' периода» of the 0409664 forms opens it), «Добавить» a currency's balance; it is saved for that month and listed.
+    ' 11.4 0409664 opening balances: the balances form for a month with none yet (as «Заполнить остатки на начало
+    ' отчётного периода» of the 0409664 forms opens it), «Добавить» a currency's balance; it is saved for that month
+    ' and listed.
     <Fact>
     Public Sub F664OpeningBalances_AddsTheCurrencysBalanceForTheMonth()
-        ' An earlier balance of the month, as the balance card (FrmTuner664D) saves it.
-        Rows(db.ConnectionString(), "F664_TUNER_INSERT", "@YEAR", "2024", "@MONTH", "03", "@KVAL", "840", "@REST_BEGIN", 10D, "@TYPE_SCHET", DBNull.Value, "@RC", 0)
         Dim listed = -1
         Dim main = MainWindow()
         Using answers = New ModalAnswers().
@@ -387,7 +386,7 @@ Public Class Jobs11_CalcReportsTests
                     f.btnSave.PerformClick()
                 End Sub)
             Try
-                Tuner664_Year = "2024"
+                Tuner664_Year = "2019"
                 Tuner664_Month = "03"
                 Using form As New FrmTuner664()
                     form.ShowDialog()
@@ -397,10 +396,10 @@ Public Class Jobs11_CalcReportsTests
             End Try
             Assert.True(answers.Texts.Count = 1 AndAlso answers.Texts(0).Contains("Информация добавлена в базу данных"), String.Join(" | ", answers.Texts))
         End Using
-        Dim saved = Rows(db.ConnectionString(), "F664_TUNER_SELECT", "@YEAR", "2024", "@MONTH", "03").Rows.Cast(Of DataRow)().Where(Function(r) CStr(r("KVAL")) = "756").ToList()
+        Dim saved = Rows(db.ConnectionString(), "F664_TUNER_SELECT", "@YEAR", "2019", "@MONTH", "03").Rows.Cast(Of DataRow)().Where(Function(r) CStr(r("KVAL")) = "756").ToList()
         Assert.Single(saved)
         Assert.Equal(2500D, Convert.ToDecimal(saved(0)("REST_BEGIN")))
-        Assert.True(listed >= 2)
+        Assert.Equal(1, listed)
     End Sub
 
     ' 11.9 0409402 → report: the month's calculated lines are shown in the report of that period (an empty form is
