@@ -186,17 +186,19 @@ Public Class FrmImportPS
         If Not CheckFields() Then Exit Sub
 
         RC = 0
-        Me.Hide()
+        ' Closed, not hidden, as every answer here: under Mono a modal dialog only hidden leaves its owner disabled.
+        ' A modal dialog closed is only hidden, so the caller still reads RC and shows it again for the next line.
+        Me.Close()
     End Sub
 
     Private Sub btnSkip_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSkip.Click
         RC = 2
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         RC = 3
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub FrmImportPS_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
@@ -214,14 +216,14 @@ Public Class FrmImportPS
         If Not CheckFields() Then Exit Sub
 
         RC = 0
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub MenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem2.Click
         If Not CheckFields() Then Exit Sub
 
         RC = 1
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub tb1013_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tb1013.KeyPress

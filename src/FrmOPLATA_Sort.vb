@@ -6,7 +6,7 @@ Public Class FrmOPLATA_Sort
     Dim ArrayFields() As String = {"", "RESIDENTS.NAMER", "PS.N_PS", "SCHET.N_SCHET", "OPLATA.D_REFER", "OPLATA.DIRECTION", "OPLATA.KODOP", "OPLATA.VALP", "OPLATA.VALK", "OPLATA.KODS"}
     Private Sub FrmOPLATA_Sort_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' SelectedIndex is -1 until set; defaulting to 0 lets the duplicate check and the
-        ' ArrayFields lookup work. Earlier choices are kept because the form is only hidden.
+        ' ArrayFields lookup work. Earlier choices are kept because a modal form closed is only hidden.
         If cmbFieldFoSort1.SelectedIndex < 0 Then cmbFieldFoSort1.SelectedIndex = 0
         If cmbFieldFoSort2.SelectedIndex < 0 Then cmbFieldFoSort2.SelectedIndex = 0
         If cmbFieldFoSort3.SelectedIndex < 0 Then cmbFieldFoSort3.SelectedIndex = 0
@@ -58,11 +58,8 @@ Public Class FrmOPLATA_Sort
                 FrmOTСHET_OPLATA_2.SelectionFormula = FrmOTСHET_OPLATA_2.SelectionFormula & " DESC"
             End If
         End If
-        Me.Hide()
-    End Sub
-
-    Private Sub FrmOPLATA_Sort_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
-        ' Cancelling the close keeps this instance and its choices for the next opening.
-        e.Cancel = True : Me.Hide()
+        ' Closed, not hidden: under Mono a modal dialog only hidden leaves its owner disabled. Closing a modal dialog
+        ' only hides it, so this instance and its choices are kept for the next opening.
+        Me.Close()
     End Sub
 End Class
