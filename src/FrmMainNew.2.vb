@@ -127,14 +127,16 @@ Partial Public Class FrmMainNew
         End If
 
         ' For PD, viewing needs a linked certificate (SPR_ID not null). The Count check comes
-        ' first so CurrentRow is never read on an empty table.
-        btnView.Enabled =
+        ' first so CurrentRow is never read on an empty table. Print takes the value itself, not btnView.Enabled:
+        ' that getter reads False while the strip's window is disabled (under Mono, by a modal card still open).
+        Dim canView As Boolean =
             (row_stat.Count > 0) AndAlso
             (
             (mdi_form = MDIForm.UK OrElse mdi_form = MDIForm.SPD OrElse mdi_form = MDIForm.VO OrElse mdi_form = MDIForm.SVO OrElse mdi_form = MDIForm.GraficFiles OrElse mdi_form = MDIForm.Dogovor) OrElse
             (mdi_form = MDIForm.PD AndAlso Not IsDBNull(DirectCast(GetMDIForm(MDIForm.PD), IMDI).Table.CurrentRow.Cells("SPR_ID").Value))
             )
-        btnPrint.Enabled = btnView.Enabled AndAlso Not (mdi_form = MDIForm.GraficFiles)
+        btnView.Enabled = canView
+        btnPrint.Enabled = canView AndAlso Not (mdi_form = MDIForm.GraficFiles)
 
         btnFind.Enabled = (row_stat.Count > 0)
         btnFilter.Enabled = (mdi_form = MDIForm.UpolnomB OrElse mdi_form = MDIForm.UpolnomR OrElse mdi_form = MDIForm.Dogovor OrElse
