@@ -196,4 +196,53 @@ Public Class Mono_FormsTests
         Assert.DoesNotContain(moved, after)
     End Sub
 
+    ' 11.20 «Сортировать» in the additional list of payments, by date descending and «Применить»: the sort dialog ends, so
+    ' the list's window takes input again and «Выполнить» runs the list in that order.
+    <Fact>
+    Public Sub PaymentsListSort_ReturnsToTheListWithItsOrder()
+        SavedClient(db.ConnectionString(), "ООО «Сортировка»")
+        Dim enabled As Boolean, order As String = Nothing
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers().
+                Answer(Of FrmOPLATA_Sort)(
+                    Sub(f)
+                        f.cmbFieldFoSort1.SelectedIndex = 4
+                        f.AscOrDesc12.Checked = True
+                        f.btnPrint.PerformClick()
+                    End Sub).
+                Answer(Of FrmOTСHET_OPLATA_2)(
+                    Sub(f)
+                        f.BtnSort.PerformClick()
+                        enabled = f.Enabled
+                        ' Left disabled, the window could not even be closed: enabled again, so that the test fails, not waits.
+                        f.Enabled = True
+                        f.btnPrint.PerformClick()
+                        order = FrmOTСHET_OPLATA_2.S21
+                    End Sub)
+                Run(main, "mnuListOplataDop_Click")
+            End Using
+        Finally
+            FrmOTСHET_OPLATA_2.SelectionFormula = ""
+            For Each f In Application.OpenForms.OfType(Of FrmReportViewer)().ToList()
+                f.Dispose()
+            Next
+            CloseMainWindow()
+        End Try
+        Assert.True(enabled)
+        Assert.Equal(" ORDER BY OPLATA.D_REFER DESC", order)
+    End Sub
+
+    ' 6.2 a UK added from the UK list through its card: the toolbar's «Печать» is on for it, as «Просмотр» is (the
+    ' toolbar is set while the card, still open, has the main window disabled under Mono).
+    <Fact>
+    Public Sub AddedUk_CanBePrintedFromTheToolbar()
+        ReadBCCASSET()
+        Using jobs As New DocumentJobs(db)
+            ShowMain(FFrmMain)
+            jobs.RegisterUK()
+            Assert.Equal({True, True}, {FFrmMain.btnView.Enabled, FFrmMain.btnPrint.Enabled})
+        End Using
+    End Sub
+
 End Class
