@@ -361,6 +361,7 @@ Public Class SqlStore
                 End If
                 res.Sets.Add(rs)
             Next
+            If name = "DB_VAL_OPER_181I" AndAlso selected IsNot Nothing AndAlso res.Sets.Count > 1 Then res.Sets(1) = LoanSchedules(res.Sets(1).Columns, selected)
             If res.Sets.Count = 0 Then
                 Dim rs As New ResultSet()
                 rs.Columns.Add("RC")
@@ -2325,6 +2326,17 @@ Public Class SqlStore
                 Return Value(r, "F2_R3_G10")
             Case "NAMEVID"
                 Return Lookup("VID_KONTR", "KOD", Value(r, "VID_KONTR"), "NAMEVID")
+            Case "N_SCHET"
+                ' A document's account is the client's account it names (SCHET_ID, as the payment and operation cards keep
+                ' it); a UK's, the account its payments went through.
+                If Not r.ContainsKey(column) Then
+                    Dim account = Cell(r, "SCHET_ID")
+                    If Not r.ContainsKey("SCHET_ID") AndAlso Not TypeOf Cell(r, "PS_ID") Is DBNull AndAlso tables.ContainsKey("OPLATA") Then
+                        account = tables("OPLATA").Rows.Where(Function(x) Normal(Cell(x, "PS_ID")) = Normal(Cell(r, "PS_ID"))).Select(Function(x) Cell(x, "SCHET_ID")).
+                            FirstOrDefault(Function(x) Not TypeOf x Is DBNull)
+                    End If
+                    If account IsNot Nothing Then Return Lookup("SCHET", "SCHET_ID", account, "N_SCHET")
+                End If
             Case "N_ACCEPT_AKT", "D_ACCEPT_AKT", "N_PUNKT", "NPA"
                 ' A violation's norm, by its type (TYPES_VIOLATIONS).
                 If r.ContainsKey("VIOLATION_TYPE") AndAlso Not r.ContainsKey(column) Then Return Lookup("TYPES_VIOLATIONS", "VIOLATION_TYPE", Cell(r, "VIOLATION_TYPE"), If(column.ToUpperInvariant() = "NPA", "NAME_REGULATORY_ACT", column))
@@ -2364,6 +2376,22 @@ Public Class SqlStore
             End If
         End If
         Return Answer(column, Nothing, Nothing, Nothing, NoArgs)
+    End Function
+
+    ''' <summary>DB_VAL_OPER_181I: its second set, the loan repayment schedule of each payment listed, is the schedule of the
+    ''' payment's UK as the credit UK card keeps it (UK_GRAF_VOZV by PS_ID), each row with the payment's BANK_ID, RESIDENT_ID
+    ''' and OPL_ID (the export files it under the payment); a payment of no UK, or of a UK without one, has none.</summary>
+    Private Function LoanSchedules(columns As List(Of String), payments As List(Of Dictionary(Of String, Object))) As ResultSet
+        Dim rs As New ResultSet()
+        rs.Columns.AddRange(columns)
+        Dim schedule As Table = Nothing
+        If Not tables.TryGetValue("UK_GRAF_VOZV", schedule) Then Return rs
+        For Each p In payments.Where(Function(x) Not TypeOf Cell(x, "PS_ID") Is DBNull)
+            For Each g In schedule.Rows.Where(Function(x) Normal(Cell(x, "PS_ID")) = Normal(Cell(p, "PS_ID")))
+                rs.Rows.Add(columns.Select(Function(c) If({"BANK_ID", "RESIDENT_ID", "OPL_ID"}.Contains(c.ToUpperInvariant()), Cell(p, c), Cell(g, c))).ToArray())
+            Next
+        Next
+        Return rs
     End Function
 
     ''' <summary>PR211_ARJ_INSERT: the archive of 211-П queries is named by the name the form proposes (@FILENAME: Z, the

@@ -73,13 +73,21 @@ Public Class Jobs07_PaymentEditorTests
         End Using
     End Sub
 
-    ' 7.2 under a UK: the card reads the UK's contract (its counterparty, terms, services) and saves the payment with it.
+    ' 7.2 under a UK: the card reads the UK's contract (its counterparty, terms, services) and saves the payment with it;
+    ' the list shows the UK's number, and the card opened on the payment shows the UK and the contract's kind.
     <Fact>
     Public Sub AddPaymentUnderAUK_IsSavedWithTheUK()
         Using jobs As New DocumentJobs(db)
             Dim ps = jobs.RegisterUK()
-            Dim opl = jobs.AddPayment("100", nPS:=CStr(jobs.Rows("UK_SELECT", "@PS_ID", ps).Rows(0)("N_PS")))
+            Dim nPS = CStr(jobs.Rows("UK_SELECT", "@PS_ID", ps).Rows(0)("N_PS"))
+            Dim opl = jobs.AddPayment("100", nPS:=nPS)
             Assert.Equal(ps, CInt(jobs.Rows("OPLATA_SEL_BY_ID", "@OPL_ID", opl).Rows(0)("PS_ID")))
+            Dim list = jobs.Open(Of FrmMDI_OPLATA)(MDI.MDIForm.Oplata)
+            Assert.Equal(nPS.Trim(), CType(list.Table, DataGridView).Rows(0).Cells("N_PS").Value.ToString().Trim())
+            Dim shown As String = Nothing
+            Dim texts = InEditor(list, Sub(f) shown = Control(Of ComboBox)(f, "cmbPS").Text.Trim() & " " & Control(Of TextBox)(f, "tbVID_KONTR").Text, edit:=True)
+            Assert.Empty(texts)
+            Assert.Equal(nPS.Trim() & " " & CStr(jobs.Rows("VID_KONTR_SELECT").Rows.Cast(Of DataRow).First(Function(r) CStr(r("KOD")) = "1")("NAMEVID")).Trim(), shown)
         End Using
     End Sub
 

@@ -179,7 +179,9 @@ Public Class Jobs10_ECopiesTests
     <Fact>
     Public Sub InOutJournal_AddsAnEntry()
         Dim number = "ВХ-" & Guid.NewGuid().ToString("N").Substring(0, 6)
-        Dim listed As List(Of String) = Nothing
+        Dim client = "ООО «Корреспондент " & number & "»"
+        SavedClient(db.ConnectionString(), client)
+        Dim listed As List(Of String) = Nothing, listedClient As String = Nothing
         Dim opened = 0, direction = -1
         Dim main = MainWindow()
         Try
@@ -188,6 +190,7 @@ Public Class Jobs10_ECopiesTests
                     Sub(f)
                         f.btnAdd.PerformClick()
                         listed = f.gridLOG.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("NUMBER_LOG").Value)).ToList()
+                        listedClient = f.gridLOG.Rows.Cast(Of DataGridViewRow).Where(Function(r) CStr(r.Cells("NUMBER_LOG").Value) = number).Select(Function(r) r.Cells("NAMER").Value.ToString()).FirstOrDefault()
                         f.btnEdit.PerformClick()
                     End Sub).
                 Answer(Of FrmLOG_IN_OUTD)(
@@ -195,6 +198,7 @@ Public Class Jobs10_ECopiesTests
                         opened += 1
                         If opened = 2 Then direction = f.cmbDIRECTION_LOG.SelectedIndex : Return
                         f.cmbDIRECTION_LOG.SelectedIndex = 0
+                        f.cmbResidents.SelectedIndex = f.cmbResidents.FindString(client)
                         f.tbNUMBER_LOG.Text = number
                         f.cmbNAME_DOC.SelectedIndex = f.cmbNAME_DOC.FindStringExact("Письмо")
                         f.tbPRIM.Text = "запрос документов"
@@ -208,6 +212,7 @@ Public Class Jobs10_ECopiesTests
             CloseMainWindow()
         End Try
         Assert.Contains(number, listed)
+        Assert.Equal(client, listedClient) ' the client's name joined (NAMER)
         Assert.Equal(0, direction)
         Dim saved = Rows(db.ConnectionString(), "LOG_IN_OUT_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("NUMBER_LOG").ToString() = number)
         Assert.Equal("Входящий", saved("DIRECTION_LOG").ToString())

@@ -263,7 +263,9 @@ Public Class Jobs11_CalcReportsTests
     <Fact>
     Public Sub F402ToExcel_WritesThePaymentsOfTheChosenCodes()
         Dim client = SavedClient(db.ConnectionString(), "ООО «Услуги»")
-        Payment(client, "@KODOP", "11100", "@SUMP", 777.25D, "@D_REFER", #3/10/2026#, "@F402_KODOP", "11100", "@KOD_VAL", "978", "@SUM_VAL", 777.25D, "@N_REFER", "ПП-402-1")
+        ' The client's account as the account card (FrmEDIT_SCHET) saves it; the payment names it by its id.
+        Dim account = Insert(db.ConnectionString(), "SCHET_INSERT", "@SCHET_ID", "@RESIDENT_ID", client, "@N_SCHET", "40702978100000000402", "@D_OPEN", #1/15/2026#, "@KODV", "978", "@UID", BCCAS.Current.User.UID)
+        Payment(client, "@SCHET_ID", account, "@KODOP", "11100", "@SUMP", 777.25D, "@D_REFER", #3/10/2026#, "@F402_KODOP", "11100", "@KOD_VAL", "978", "@SUM_VAL", 777.25D, "@N_REFER", "ПП-402-1")
         Payment(client, "@KODOP", "10100", "@SUMP", 1D, "@D_REFER", #3/10/2026#, "@F402_KODOP", "10100", "@KOD_VAL", "978", "@SUM_VAL", 1D, "@N_REFER", "ПП-402-2")
         Dim folder = Path.Combine(Path.GetTempPath(), "F402_XL_" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
@@ -297,6 +299,8 @@ Public Class Jobs11_CalcReportsTests
         Directory.Delete(folder, True)
         Assert.Contains("ПП-402-1", cells)
         Assert.DoesNotContain("ПП-402-2", cells)
+        Assert.Contains("40702978100000000402", cells) ' the payment's account and client (N_SCHET, NAMER) joined
+        Assert.Contains("ООО «Услуги»", cells)
     End Sub
 
     ' 11.15 Currency-operations database to Excel: the chosen client's operations are written to the workbook and
@@ -308,7 +312,7 @@ Public Class Jobs11_CalcReportsTests
         ' Each client's account as the account card (FrmEDIT_SCHET) saves it; the payment names the account by its id.
         For Each c In {New With {.ID = client, .N = "40702840100000000015", .Kodop = "11100"}, New With {.ID = other, .N = "40702840100000000099", .Kodop = "10100"}}
             Dim account = Insert(db.ConnectionString(), "SCHET_INSERT", "@SCHET_ID", "@RESIDENT_ID", c.ID, "@N_SCHET", c.N, "@D_OPEN", #1/15/2026#, "@KODV", "840", "@UID", BCCAS.Current.User.UID)
-            Payment(c.ID, "@SCHET_ID", account, "@KODOP", c.Kodop, "@SUMP", 500D, "@D_REFER", #3/10/2026#)
+            Payment(c.ID, "@SCHET_ID", account, "@KODOP", c.Kodop, "@SUMP", 500D, "@VALK", "840", "@SUMK", 500D, "@D_REFER", #3/10/2026#)
         Next
         Dim folder = Path.Combine(Path.GetTempPath(), "DBVO_" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
@@ -334,10 +338,13 @@ Public Class Jobs11_CalcReportsTests
             cells = workbook.Worksheet(1).CellsUsed().Select(Function(c) c.GetString()).ToList()
         End Using
         Directory.Delete(folder, True)
-        ' Told apart by their operation codes: the account number the real database joins from the payment's account
-        ' (DB_VAL_OPER_181I's N_SCHET by SCHET_ID) the stand-in does not join.
+        ' The payment's account and client joined (N_SCHET by SCHET_ID, NAMER); a payment of no UK has no loan schedule rows
+        ' under it (its currency 840 once).
         Assert.Contains("11100", cells)
         Assert.DoesNotContain("10100", cells)
+        Assert.Contains("40702840100000000015", cells)
+        Assert.Contains("ООО «База ВО»", cells)
+        Assert.Single(cells.Where(Function(c) c = "840"))
         Assert.Equal(book, GetPrivateIni(gAppName, "DB_VAL_OPER_EXCEL_PATH", gBCCASSETFileName))
     End Sub
 
@@ -679,6 +686,10 @@ Public Class Jobs11_CalcReportsTests
         Dim saved = Contract(client, "2", "ИМП-173")
         Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@NAMEB_OFORM", "АО «Банк»", "@D_PS", #2/1/2025#, "@N_PS", "25010173/1000/0000/2/1",
                "@NAMER", "ООО «Нарушения 173»", "@DOG_ID", saved("DOG_ID"), "@DOG_NPP", saved("DOG_NPP"))
+        ' A payment of the UK through the client's account (saved as the account and payment cards save them).
+        Dim uk = CInt(Rows(db.ConnectionString(), "UK_SELECT", "@RESIDENT_ID", client).Rows(0)("PS_ID"))
+        Dim account = Insert(db.ConnectionString(), "SCHET_INSERT", "@SCHET_ID", "@RESIDENT_ID", client, "@N_SCHET", "40702840100000000173", "@D_OPEN", #1/15/2025#, "@KODV", "840", "@UID", BCCAS.Current.User.UID)
+        Payment(client, "@PS_ID", uk, "@SCHET_ID", account, "@KODOP", "11100", "@SUMP", 100D, "@D_REFER", #3/10/2025#)
         Dim before = Directory.GetFiles(Path.GetTempPath(), "Книга*.xlsx").ToList()
         Dim main = MainWindow()
         Using answers = New ModalAnswers().Answer(Of FrmOTCHET_VIOLATIONS_173_19_1_EXCEL)(
@@ -703,8 +714,13 @@ Public Class Jobs11_CalcReportsTests
                     Return book.Worksheet(1).CellsUsed().Any(Function(c) c.GetString() = "25010173/1000/0000/2/1")
                 End Using
             End Function).ToList()
-        ' Items 1 and 2 each have their workbook.
+        ' Items 1 and 2 each have their workbook, with the UK's account (that of its payments).
         Assert.Equal(2, written.Count)
+        Assert.All(written, Sub(f)
+                                Using book As New ClosedXML.Excel.XLWorkbook(f)
+                                    Assert.Contains(book.Worksheet(1).CellsUsed(), Function(c) c.GetString() = "40702840100000000173")
+                                End Using
+                            End Sub)
         written.ForEach(Sub(f) File.Delete(f))
     End Sub
 

@@ -178,14 +178,17 @@ Public Class Jobs11_ReportsTests
     <Fact>
     Public Sub ListOfConfirmingDocuments_ShowsThePD()
         Dim client = SavedClient("ООО «Поставщик»")
-        ' The PD as its card (FrmSPR_CONFIRMD) saves it, outside any UK.
-        Saved("SPR_CONFIRM_INSERT", "@RESIDENT_ID", client, "@PS_ID", 0, "@SPR_ID", 1, "@NPP", 1, "@KODD", "01_3", "@DIRECTION", 1, "@D_PRED", #2/5/2024#,
+        ' The PD as its card (FrmSPR_CONFIRMD) saves it, under the client's UK (saved as the UK card saves it).
+        Dim uk = Insert("UK_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@NAMEB_OFORM", "АО «Банк»", "@D_PS", #2/1/2024#, "@N_PS", "24020777/1000/0000/1/1")
+        Saved("SPR_CONFIRM_INSERT", "@RESIDENT_ID", client, "@PS_ID", uk, "@SPR_ID", 1, "@NPP", 1, "@KODD", "01_3", "@DIRECTION", 1, "@D_PRED", #2/5/2024#,
               "@D_DOC", #2/2/2024#, "@N_GTD", "10702030/020224/0000777", "@SUMP", 100D, "@VALP", "840", "@SUMK", 100D, "@UID", BCCAS.Current.User.UID, "@RC", 0)
         Dim form As New FrmOTCHET_CONFIRM_DOC()
         Dim text = Run(form, Sub()
                              End Sub, "btnPrint_Click")
         Assert.Contains("SPR_CONFIRM_SELECT_PD_OTCHET", text)
         Assert.Contains("10702030/020224/0000777", text)
+        Assert.Contains("ООО «Поставщик»", text) ' the client and UK joined (NAMER, N_PS)
+        Assert.Contains("24020777/1000/0000/1/1", text)
     End Sub
 
     ' 11.18 List of registered contracts: the report is given the selection and the totals.
@@ -360,7 +363,9 @@ Public Class Jobs11_ReportsTests
     ' UK number.
     <Fact>
     Public Sub DTFromFTS_ListsTheDeclarations()
-        SavedClient("ООО «ФТС»")
+        Dim client = SavedClient("ООО «ФТС»")
+        ' The UK the DT names (N_PC), as the UK card saves it: the DT is the client's.
+        Insert("UK_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@NAMEB_OFORM", "АО «Банк»", "@D_PS", #5/1/2024#, "@N_PS", "24050555/1000/0000/1/1")
         Saved("GTD_INSERT", "@GTD_ID", "2", "@ND", "10702010/050524/0000555", "@N_PC", "24050555/1000/0000/1/1", "@UID", BCCAS.Current.User.UID, "@RESIDENT_ID", 0, "@PS_ID", 0, "@RC", 0)
         Dim before = Directory.GetFiles(Path.GetTempPath(), "Книга*.xlsx").ToList()
         Dim form As New FrmDT_LOAD_REPORT()
@@ -379,6 +384,7 @@ Public Class Jobs11_ReportsTests
             End Function).ToList()
         Assert.Contains("10702010/050524/0000555", cells)
         Assert.Contains("24050555/1000/0000/1/1", cells)
+        Assert.Contains("ООО «ФТС»", cells) ' the client joined (NAMER)
     End Sub
 
     ' 11.19 List of payments: the client's payments reach the report.
