@@ -638,21 +638,26 @@ Public Class Jobs05_09EditorsTests
     End Sub
 
     <Fact>
-    Public Sub OperationToPayment_OpensThePaymentCardFilledFromTheOperation() ' 8.8
+    Public Sub OperationToPayment_OpensThePaymentCardFilledFromTheOperation() ' 8.8, of an operation under a UK
         Using jobs As New DocumentJobs(db)
-            Operation(jobs)
+            Dim nPS = NumberOf(jobs, Registered(jobs)).Trim()
+            jobs.AddOperation("15", "10", nPS)
+            ' The certificate list and its operations show the UK's number (N_PS by PS_ID).
+            Dim svo = jobs.Open(Of FrmMDI_SVO)(MDI.MDIForm.SVO)
+            Assert.Equal(nPS, CType(svo.Table, DataGridView).Rows(0).Cells("SVO_N_PS").Value.ToString().Trim())
+            Assert.Equal(nPS, CType(svo.GridVO, DataGridView).Rows(0).Cells("N_PS").Value.ToString().Trim())
             Dim frm = jobs.Open(Of FrmMDI_VO)(MDI.MDIForm.VO)
             Dim shown As String = Nothing, sum As Decimal
             Using answers = New ModalAnswers()
                 answers.Answer(Of FrmOplataD)(
                     Sub(d)
-                        shown = String.Join(" ", d.cmbKODOP.Text, d.cmbVALP.Text, d.cmbDIRECTION.Text)
+                        shown = String.Join(" ", d.cmbKODOP.Text, d.cmbVALP.Text, d.cmbDIRECTION.Text, d.cmbPS.Text.Trim())
                         sum = CDec(d.tbSUMP.Text)
                     End Sub)
                 frm.ToOplata()
                 Assert.False(answers.Texts.Any(Function(t) t.Contains("Ошибка")), String.Join(" | ", answers.Texts))
             End Using
-            Assert.Equal("10100 840 1-зачисление", shown)
+            Assert.Equal("10100 840 1-зачисление " & nPS, shown)
             Assert.Equal(10D, sum)
         End Using
     End Sub

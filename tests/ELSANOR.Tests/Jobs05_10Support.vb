@@ -103,9 +103,9 @@ Public Class DocumentJobs
 
     ''' <summary>
     ''' A currency operation (181-И, code 10100, credited, in USD, notice and contract К-7) entered as a new certificate
-    ''' in its card from the operation list's «Добавить»; returns its VO_ID.
+    ''' in its card from the operation list's «Добавить» (under the UK numbered nPS if given); returns its VO_ID.
     ''' </summary>
-    Public Function AddOperation(nUved As String, sum As String) As Integer
+    Public Function AddOperation(nUved As String, sum As String, Optional nPS As String = Nothing) As Integer
         Dim frm = Open(Of FrmMDI_VO)(MDI.MDIForm.VO)
         Using answers = New ModalAnswers() With {.Yes = True}
             answers.Answer(Of FrmSPR_VAL_OPRD_181I)(
@@ -115,13 +115,13 @@ Public Class DocumentJobs
                     d.tbN_UVED.Text = nUved
                     d.tbD_UVED.Text = "01.04.2024"
                     d.tbD_SPR.Text = "01.04.2024"
+                    If nPS IsNot Nothing Then d.cmbPS.SelectedIndex = d.cmbPS.FindString(nPS.Trim())
                     d.cmbKODOP.SelectedIndex = d.cmbKODOP.FindStringExact("10100")
                     d.cmbVALP.Text = "840"
                     d.tbSUMP.Text = sum
-                    d.cmbVALK.Text = "840"
+                    If nPS Is Nothing Then d.cmbVALK.Text = "840" ' under a UK the card proposes the UK's currency and contract
                     d.tbSUMK.Text = sum
-                    d.tbN_DOG.Text = "К-7"
-                    d.tbD_DOG.Text = "10.01.2024"
+                    If nPS Is Nothing Then d.tbN_DOG.Text = "К-7" : d.tbD_DOG.Text = "10.01.2024"
                     d.cmbPR_PRED_DOC.SelectedIndex = 4
                     d.cmdAdd.PerformClick()
                 End Sub)

@@ -23,18 +23,23 @@ Public Class Jobs09_ConfirmingDocumentsTests
 
             Assert.Equal({a, b}, Listed(frm.Table, "PD_ID"))
             Assert.Contains(MDI.CurrentID.PD_ID, {a, b})
+            ' Each with its UK's number (N_PS by PS_ID).
+            Dim nPS = CStr(jobs.Rows("UK_SELECT", "@PS_ID", ps).Rows(0)("N_PS")).Trim()
+            Assert.All(CType(frm.Table, DataGridView).Rows.Cast(Of DataGridViewRow), Sub(r) Assert.Equal(nPS, r.Cells("N_PS").Value.ToString().Trim()))
         End Using
     End Sub
 
     <Fact>
     Public Sub BrowseCertificates_ListsCertificatesAndTheDocumentsOfTheCurrentOne() ' 9.2, 9.4, 9.7 (one row per certificate)
         Using jobs As New DocumentJobs(db)
-            Dim a = jobs.AddDocument(jobs.RegisterUK(), "ГТД-5", "10")
+            Dim ps = jobs.RegisterUK()
+            Dim a = jobs.AddDocument(ps, "ГТД-5", "10")
 
             Dim frm = jobs.Open(Of FrmMDI_SPD)(MDI.MDIForm.SPD)
 
             Dim spd = CInt(jobs.Rows("SPR_CONFIRM_SELECT_BY_ID", "@PD_ID", a).Rows(0)("SPR_ID"))
             Assert.Equal({spd}, Listed(frm.GridSPD, "SPR_ID"))
+            Assert.Equal(CStr(jobs.Rows("UK_SELECT", "@PS_ID", ps).Rows(0)("N_PS")).Trim(), CType(frm.GridSPD, DataGridView).Rows(0).Cells("N_PS").Value.ToString().Trim()) ' its UK's number
             Assert.Equal({a}, Listed(frm.GridPD, "PD_ID"))
             ' The list's filters, one after the other: 181-И, then all again.
             For Each item In {frm.menuFilter181, frm.menuFilterAll}
