@@ -260,10 +260,11 @@ Public Class Jobs06_UkMoreTests
     End Sub
 
     <Fact>
-    Public Sub PaymentFromATransferredVBK_IsAddedToSectionII() ' 6.6
+    Public Sub PaymentFromATransferredVBK_IsAddedToSectionII() ' 6.6, and «изменить» opens it filled
         Using jobs As New DocumentJobs(db)
             Dim a = Registered(jobs, "24020001/1481/0000/1/1")
             Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+            Dim edited As String = Nothing
 
             jobs.Driving(Of FrmUK_Contract)(Sub() frm.Edit(),
                 Sub(card) OnCard(card, Sub()
@@ -286,12 +287,22 @@ Public Class Jobs06_UkMoreTests
                                                    If Not payment.IsDisposed Then payment.Close()
                                                End Sub)
                                            DocumentJobs.Handler(card, "mnuOtherBank_Click", card, EventArgs.Empty)
+                                           ' «изменить» on it: the card reads it back (OPLATA_VBK_SELECT_BY_ID with the UK's N_PS).
+                                           Dim grid = CType(Field(card, "gridOplata"), DataGridView)
+                                           grid.CurrentCell = grid.Rows(0).Cells("OPL_ID")
+                                           WhenOpen(Of FrmOplata_VBKD)(
+                                               Sub(payment)
+                                                   edited = Field(payment, "tbSUMP").Text & " " & Field(payment, "cmbVALP").Text
+                                                   payment.Close()
+                                               End Sub)
+                                           DocumentJobs.Handler(card, "btnEditOplata_Click", card, EventArgs.Empty)
                                        End Sub), DialogResult.Yes)
 
             Assert.Equal({"Платеж добавлен."}, jobs.Messages)
             Dim added = jobs.Rows("OPLATA_VBK_SELECT", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a).Rows.Cast(Of DataRow).Single()
             Assert.Equal("11100", CStr(added("KODOP")).Trim())
             Assert.Equal("2629/0000", CStr(added("REGNB")))
+            Assert.Equal("100,00 840", edited)
         End Using
     End Sub
 
