@@ -348,33 +348,8 @@ Public Class Jobs11_CalcReportsTests
         Assert.Equal(book, GetPrivateIni(gAppName, "DB_VAL_OPER_EXCEL_PATH", gBCCASSETFileName))
     End Sub
 
-    ' 11.37 Main information on an unregistered contract: the chosen client's contract reaches the report.
-    <Fact>
-    Public Sub UnregisteredContractReport_ShowsTheChosenContract()
-        Dim client = SavedClient(db.ConnectionString(), "ООО «Без УК»")
-        Contract(client, "1", "НК-2026/5")
-        Dim main = MainWindow()
-        Using answers = New ModalAnswers().Answer(Of FrmDOGOVOR_NOUK_REPORT)(
-            Sub(f)
-                Pick(f.cmbResidents, "ООО «Без УК»")
-                Pick(f.cmbDOG, "НК-2026/5")
-                f.BtnRun.PerformClick()
-            End Sub)
-            Try
-                Run(main, "mnuReportDOG_Click")
-            Finally
-                CloseMainWindow()
-            End Try
-            Assert.True(answers.Texts.Count = 0, String.Join(" | ", answers.Texts))
-        End Using
-        Dim shown = ShownText()
-        CloseViewers()
-        Assert.Contains("DOGOVOR_NOUK_REPORT", shown)
-        Assert.Contains("НК-2026/5", shown)
-    End Sub
-
-    ' 11.37 The contracts offered are those without a UK (one registered is left out); the report's payments are the
-    ' contract's payments.
+    ' 11.37 Main information on an unregistered contract: the contracts offered are those without a UK (one registered is
+    ' left out); the chosen contract and its payments reach the report.
     <Fact>
     Public Sub UnregisteredContractReport_OffersContractsWithoutUkAndListsTheirPayments()
         Dim tag = Guid.NewGuid().ToString("N").Substring(0, 6)
@@ -402,6 +377,8 @@ Public Class Jobs11_CalcReportsTests
         Dim shown = ShownText()
         CloseViewers()
         Assert.DoesNotContain(offered, Function(x) x.Contains("УК-" & tag))
+        Assert.Contains("DOGOVOR_NOUK_REPORT", shown)
+        Assert.Contains("НК-" & tag, shown)
         Dim payments = shown.Substring(shown.IndexOf("--- Информация о платежах ---", StringComparison.Ordinal))
         Assert.Contains("ПП-" & tag, payments.Substring(0, If(payments.IndexOf("--- ", 4, StringComparison.Ordinal) < 0, payments.Length, payments.IndexOf("--- ", 4, StringComparison.Ordinal))))
     End Sub
