@@ -16,6 +16,7 @@ Friend Class ModalAnswers
     Public Property Yes As Boolean
     Private ReadOnly steps As New Dictionary(Of Type, Action(Of Form))
     Private ReadOnly seen As New HashSet(Of Form)
+    Private ReadOnly left As New HashSet(Of Type)
     Private ReadOnly errors As New List(Of Exception)
     Private WithEvents ticker As New Timer With {.Interval = 100}
 
@@ -28,10 +29,18 @@ Friend Class ModalAnswers
         Return Me
     End Function
 
+    ''' <summary>Leaves the dialogs of that type to the program, which closes them itself (a progress window at its work's
+    ''' end); waited for in a loop of its own, the window disposed there would leave Mono's modal loop running.</summary>
+    Public Function Leave(Of T As Form)() As ModalAnswers
+        left.Add(GetType(T))
+        Return Me
+    End Function
+
     Private Sub Tick(sender As Object, e As EventArgs) Handles ticker.Tick
         For Each f In Application.OpenForms.Cast(Of Form)().ToList()
             If Not f.Modal OrElse Not f.Visible OrElse seen.Contains(f) Then Continue For
             seen.Add(f)
+            If left.Contains(f.GetType()) Then Continue For
             Dim stepOn As Action(Of Form) = Nothing
             If steps.TryGetValue(f.GetType(), stepOn) Then
                 ' Run after this tick returns: a timer does not tick again while its handler runs, and the step's

@@ -162,4 +162,48 @@ Public Class Jobs12_MoreTests
         Assert.Contains(saved.Rows.Cast(Of DataRow)(), Function(r) CInt(r("PS_ID")) = ids(1) AndAlso CInt(r("RESIDENT_ID")) = ids(0))
         Assert.Equal({ids(1)}, chosen)
     End Sub
+
+    ' 12.9 «Экспорт информации в Excel»: the chosen UK are written to the report's workbook (with its client's telex).
+    <Fact>
+    Public Sub Prolongation_ExportsTheChosenUkToExcel()
+        Dim name = "ООО «Пролонгация " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
+        Dim ids = NewClientWithUk(name, "12090002/1481/0000/2/1")
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), BCCAS.Application.ApplicationInfo.Code)
+        IO.Directory.CreateDirectory(folder)
+        Dim books = Function() IO.Directory.GetFiles(folder, "UK_PROLONG_OTCHET_*.xlsx", IO.SearchOption.AllDirectories)
+        Dim before = books()
+        Dim context = Threading.SynchronizationContext.Current
+        Dim main = MainWindow()
+        Try
+            ' The background export reports its end to the window thread, as under the program's message loop.
+            Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+            Using answers = New ModalAnswers()
+                answers.Answer(Of FrmOTCHET_PROLONG)(
+                Sub(f)
+                    Jobs12_ToDoTests.PickResident(f.cmbResidents, name)
+                    f.BtnFilter.PerformClick()
+                    f.gridPS.ChooseRow(f.gridPS.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PS_ID").Value) = ids(1)).Index, True)
+                    f.rbExcel.Checked = True
+                    f.btnPrint.PerformClick()
+                End Sub)
+                ' The export runs under the progress window, which its end closes.
+                answers.Leave(Of FrmProcess)()
+                Run(main, "mnuListUKToProlong_Click")
+                Assert.True(answers.Texts.Any(Function(t) t.Contains("Экспорт информации выполнен.")), String.Join(" | ", answers.Texts))
+            End Using
+        Finally
+            CloseMainWindow()
+            Threading.SynchronizationContext.SetSynchronizationContext(context)
+        End Try
+        Dim written = books().Except(before).ToList()
+        Dim cells = written.SelectMany(
+            Function(f)
+                Using book As New ClosedXML.Excel.XLWorkbook(f)
+                    Return book.Worksheet(1).CellsUsed().Select(Function(c) c.GetString()).ToList()
+                End Using
+            End Function).ToList()
+        written.ForEach(AddressOf IO.File.Delete)
+        Assert.Contains(name, cells)
+        Assert.Contains("12090002/1481/0000/2/1", cells)
+    End Sub
 End Class
