@@ -2613,7 +2613,7 @@ Public Class SqlStore
     ''' <summary>P788_INFO_SELECT and P788_OPLATA_INFO_SELECT (788-П): the bank's payments credited (DIRECTION 1, 7, 8) from
     ''' @D_BEG to @D_END (NULL: open), of the client @RESIDENT_ID (NULL: all), that have a ДТ (OPLATA_DT). P788_INFO_SELECT
     ''' answers each ДТ not yet queried (STATUS_DT 0) with its payment's columns, P788_OPLATA_INFO_SELECT each payment with a
-    ''' ДТ not yet in a message (STATUS_DT other than 7); unticked (SELECT_FLAG), with the client's NAMER.</summary>
+    ''' ДТ not yet in a message (STATUS_DT other than 7); unticked (SELECT_FLAG), with the payment's joined columns (NAMER).</summary>
     Private Function PaymentsWithDt(name As String, args As List(Of SqlArg)) As CallResult
         Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
         Dim given = Function(k As String) If(passed.ContainsKey(k), passed(k), DBNull.Value)
@@ -2632,10 +2632,9 @@ Public Class SqlStore
                                               (Not till.HasValue OrElse DayOf(Cell(x, "D_REFER")).Value <= till.Value))
             Dim own = dts.Rows.Where(Function(d) Normal(Cell(d, "OPL_ID")) = Normal(Cell(p, "OPL_ID")) AndAlso
                                                  If(perDt, Normal(Cell(d, "STATUS_DT")) = "0", Normal(Cell(d, "STATUS_DT")) <> "7")).ToList()
-            Dim namer = Lookup("RESIDENTS", "RESIDENT_ID", Cell(p, "RESIDENT_ID"), "NAMER")
             For Each d In If(perDt, own, own.Take(1))
-                rs.Rows.Add(rs.Columns.Select(Function(c) If(c = "SELECT_FLAG", CObj(False), If(c = "NAMER", namer,
-                                                              If(perDt AndAlso Not TypeOf Cell(d, c) Is DBNull, Cell(d, c), Cell(p, c))))).ToArray())
+                rs.Rows.Add(rs.Columns.Select(Function(c) If(c = "SELECT_FLAG", CObj(False),
+                                                              If(perDt AndAlso Not TypeOf Cell(d, c) Is DBNull, Cell(d, c), Value(p, c)))).ToArray())
             Next
         Next
         res.Sets.Add(rs)
