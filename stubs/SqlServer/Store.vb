@@ -1475,7 +1475,8 @@ Public Class SqlStore
 
     ''' <summary>OTCHET_OPLATA_2 (11.20), the payments' additional list: the stored payments (OPLATA) narrowed by the WHERE
     ''' fragments @S1..@S22 the form FrmOTСHET_OPLATA_2 builds (" And TABLE.COLUMN op literal", IS [NOT] NULL, And/Or in
-    ''' brackets, CHARINDEX, IN (SELECT T.C FROM T WHERE ...)), in the order kept (the sort @S21 is not applied).
+    ''' brackets, CHARINDEX, IN (SELECT T.C FROM T WHERE ...)), in the order of the sort @S21 (" ORDER BY TABLE.COLUMN [ASC|DESC], ...",
+    ''' NULL first when ascending; else as kept).
     ''' A payment's TABLE.COLUMN is its own (OPLATA) or that of the row of TABLE by the table's key the payment holds
     ''' (RESIDENTS, PS, SCHET, DOGOVOR, IN_PART_BANKS; NULL without one); the answer columns NAME=TABLE.COLUMN of its
     ''' procedures.tsv line are joined so, then every column of the payments.</summary>
@@ -1501,6 +1502,11 @@ Public Class SqlStore
                                    End Function
                         End Function
         Dim rows = payments.Rows.Where(Function(r) test(columnsOf(r))).ToList()
+        For Each term In Text.RegularExpressions.Regex.Matches(part("S21"), "(\w+)\.(\w+)(\s+DESC\b)?", Text.RegularExpressions.RegexOptions.IgnoreCase).Cast(Of Text.RegularExpressions.Match)().Reverse()
+            Dim tb = term.Groups(1).Value, c = term.Groups(2).Value, sign = If(term.Groups(3).Success, -1, 1)
+            Dim order = Function(a As Object, b As Object) sign * If(CompareValues(a, b), If(TypeOf b Is DBNull, 1, 0) - If(TypeOf a Is DBNull, 1, 0))
+            rows = rows.OrderBy(Function(r) r, Comparer(Of Dictionary(Of String, Object)).Create(Function(x, y) order(columnsOf(x)(tb, c), columnsOf(y)(tb, c)))).ToList()
+        Next
         Dim info = procs("OTCHET_OPLATA_2")
         Dim rs As New ResultSet()
         rs.Columns.AddRange(info.Sets(0))

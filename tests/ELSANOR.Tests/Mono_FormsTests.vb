@@ -197,11 +197,15 @@ Public Class Mono_FormsTests
     End Sub
 
     ' 11.20 «Сортировать» in the additional list of payments, by date descending and «Применить»: the sort dialog ends, so
-    ' the list's window takes input again and «Выполнить» runs the list in that order.
+    ' the list's window takes input again and «Выполнить» runs the list in that order (a payment of 05.03 before one of 04.03).
     <Fact>
     Public Sub PaymentsListSort_ReturnsToTheListWithItsOrder()
-        SavedClient(db.ConnectionString(), "ООО «Сортировка»")
-        Dim enabled As Boolean, order As String = Nothing
+        Dim client = SavedClient(db.ConnectionString(), "ООО «Сортировка»")
+        For Each day In {4, 5}
+            Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@NPP", day, "@DIRECTION", 1, "@KODOP", "11100", "@VALP", "840", "@SUMP", 50D,
+                   "@D_PLAT", New Date(2024, 3, day), "@N_PLAT", "ПП-" & day, "@D_REFER", New Date(2024, 3, day), "@N_REFER", "SORT-" & day, "@PRIZ_138", "2")
+        Next
+        Dim enabled As Boolean, order As String = Nothing, shown As String = Nothing
         Dim main = MainWindow()
         Try
             Using answers = New ModalAnswers().
@@ -221,6 +225,7 @@ Public Class Mono_FormsTests
                         order = FrmOTСHET_OPLATA_2.S21
                     End Sub)
                 Run(main, "mnuListOplataDop_Click")
+                shown = DirectCast(GetType(FrmReportViewer).GetField("Viewer", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), Control).Controls(0).Text
             End Using
         Finally
             FrmOTСHET_OPLATA_2.SelectionFormula = ""
@@ -231,6 +236,8 @@ Public Class Mono_FormsTests
         End Try
         Assert.True(enabled)
         Assert.Equal(" ORDER BY OPLATA.D_REFER DESC", order)
+        Dim at = {"SORT-5", "SORT-4"}.Select(Function(n) shown.IndexOf(n, StringComparison.Ordinal)).ToArray()
+        Assert.True(at(0) >= 0 AndAlso at(0) < at(1), shown)
     End Sub
 
     ' 6.2 a UK added from the UK list through its card: the toolbar's «Печать» is on for it, as «Просмотр» is (the
