@@ -1386,12 +1386,15 @@ Public Class SqlStore
     End Function
 
     ''' <summary>CRP_VBK_CONFIRM_138 with @PR_N_RAZDEL_VBK: the UK's PD of that subsection of the VBK's section III, as the PD
-    ''' card keeps it (PR_N_RAZDEL_VBK '2' for III.II; '1' or, from a card that does not ask, none for III.I).</summary>
+    ''' card keeps it (PR_N_RAZDEL_VBK '2' for III.II; '1' or, from a card that does not ask, none for III.I). The value is read
+    ''' as the list of an IN (...): "1", "'1'", "'1','2'"; "NULL" asks for every subsection.</summary>
     Private Function DocumentsOfSubsection(name As String, args As List(Of SqlArg)) As CallResult
         Dim asked = args.First(Function(x) x.Name.Equals("PR_N_RAZDEL_VBK", StringComparison.OrdinalIgnoreCase))
         Dim res = [Call](name, args.Where(Function(x) x IsNot asked).ToList())
         Dim kept = res.Sets(0).Columns.FindIndex(Function(c) c.Equals("PR_N_RAZDEL_VBK", StringComparison.OrdinalIgnoreCase))
-        res.Sets(0).Rows.RemoveAll(Function(r) If(kept < 0 OrElse TypeOf r(kept) Is DBNull OrElse TdsType.ToText(r(kept)).Trim() = "", "1", Normal(r(kept))) <> Normal(asked.Value))
+        Dim listed = TdsType.ToText(asked.Value).Split(","c).Select(Function(v) Normal(v.Trim().Trim("'"c))).ToList()
+        If listed.Contains("NULL") Then Return res
+        res.Sets(0).Rows.RemoveAll(Function(r) Not listed.Contains(If(kept < 0 OrElse TypeOf r(kept) Is DBNull OrElse TdsType.ToText(r(kept)).Trim() = "", "1", Normal(r(kept)))))
         Return res
     End Function
 

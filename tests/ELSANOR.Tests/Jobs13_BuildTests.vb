@@ -42,13 +42,15 @@ Public Class Jobs13_BuildTests
 
     ' 13.17 6406-У → ВБК (контракты), строка 13: the UK with a payment in the period chosen (8-14 October 2025) is
     ' listed (VBK_LIST_TO_CB_S8A) and gets its VBK written under the 6406-У name, found valid in the protocol, logged as sent and packed with its comment file into the
-    ' day's archive in the chosen folder. (The credit agreements' item takes the same path.)
+    ' day's archive in the chosen folder; its PD (kept in III.I) stands in section III. (The credit agreements' item takes the same path.)
     <Fact>
     Public Sub VbkLine13_WritesTheSelectedUksVbkAndLogsIt()
         Dim nPs As String = Nothing, psID As Integer
         Dim client = ClientWithUk(nPs, psID)
         Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@PS_ID", psID, "@NPP", 1, "@D_REFER", New Date(2025, 10, 9),
                "@DIRECTION", "1", "@KODOP", "10100", "@VALP", "840", "@SUMP", 2500D, "@VALK", "840", "@SUMK", 2500D, "@KODS", "276", "@PRIZ_138", "2")
+        Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@PD_ID", "@RESIDENT_ID", client, "@PS_ID", psID, "@NPP", 1, "@KODD", "02_3", "@D_PRED", New Date(2025, 10, 10),
+               "@D_DOC", New Date(2025, 10, 10), "@N_GTD", "10130010/101025/0000013", "@SUMP", 2500D, "@VALP", "840", "@VALK", "840", "@SUMK", 2500D, "@PRIZ_138", "2", "@PRIZ_POST", "1", "@KODS", "276")
         Dim folder = NewFolder(), protocols = NewFolder()
         Dim period As Object() = Nothing
         Dim main = MainWindow()
@@ -77,6 +79,7 @@ Public Class Jobs13_BuildTests
         Assert.Contains("file=""" & name & """", xml)
         Assert.Contains("<Pasport>" & nPs & "</Pasport>", xml)
         Assert.Contains("<D101>Partner GmbH</D101>", xml)
+        Assert.Matches("<Table7 [^>]*nRec=""1"">\s*<Rec [^>]*>\s*<D301>1</D301>\s*<D302>10130010/101025/0000013</D302>", xml)
         Assert.True(File.Exists(Path.Combine(copied, "re_VBK10000000_" & Format(Common.gBaseDate, "yyMMdd") & ".txt")))
         Dim protocol = File.ReadAllText(Path.Combine(protocols, "VBK" & Format(Common.gBaseDate, "yyyyMMdd") & ".txt"), Text.Encoding.Default)
         Assert.Contains(nPs & "   " & name & "  Соответствует", protocol)
