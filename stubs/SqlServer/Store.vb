@@ -2575,7 +2575,8 @@ Public Class SqlStore
 
     ''' <summary>VBK_LIST_TO_CB_S8A and _PREVIEW: the bank's UK of the class (@VBK_TYPE 0: contracts, kind 1-4, 9 in the UK
     ''' number; 1: credit agreements, 5, 6) to report for the period @YEAR, @MONTH, @DEKADE (the week of the 6406-У form:
-    ''' 1-7, 8-14, 15-21, 22 to the month's end) that has in it a payment (OPLATA: D_REFER), a PD (SPR_CONFIRM: D_DOC or
+    ''' 1-7, 8-14, 15-21, 22 to the month's end; before April 2021 the 4927-У dekade: 1-10, 11-20, 21 to the end) that
+    ''' has in it a payment (OPLATA: D_REFER), a PD (SPR_CONFIRM: D_DOC or
     ''' D_PRED) or a change of its own (registered D_PS, changed D_PS_MOD, deregistered D_CLOSE). STATUS 1: on the books at
     ''' the period's end; 2: deregistered in it, not on the bases 6.1.1 / 6.1.3; 3: deregistered earlier, listed for its
     ''' payments and PD only. KOR_OPLATA and KOR_PD count the period's payments and PD (NULL: none).</summary>
@@ -2583,8 +2584,10 @@ Public Class SqlStore
         Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
         Dim bank = Normal(passed("BANK_ID"))
         Dim week = CInt(Amount(passed("DEKADE")))
-        Dim first = New Date(CInt(Amount(passed("YEAR"))), CInt(Amount(passed("MONTH"))), 1 + 7 * (week - 1))
-        Dim last = If(week >= 4, New Date(first.Year, first.Month, 1).AddMonths(1).AddDays(-1), first.AddDays(6))
+        Dim month = New Date(CInt(Amount(passed("YEAR"))), CInt(Amount(passed("MONTH"))), 1)
+        Dim span = If(month < #4/1/2021#, 10, 7)
+        Dim first = month.AddDays(span * (week - 1))
+        Dim last = If(week >= If(span = 10, 3, 4), month.AddMonths(1).AddDays(-1), first.AddDays(span - 1))
         Dim kinds = If(Normal(passed("VBK_TYPE")) = "0", "12349", "56")
         Dim inPeriod = Function(r As Dictionary(Of String, Object), c As String) DayOf(Cell(r, c)).HasValue AndAlso DayOf(Cell(r, c)).Value >= first AndAlso DayOf(Cell(r, c)).Value <= last
         Dim count = Function(uk As Dictionary(Of String, Object), tableName As String, dates As String())

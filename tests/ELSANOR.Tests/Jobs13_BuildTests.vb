@@ -137,14 +137,14 @@ Public Class Jobs13_BuildTests
         Assert.Equal({1, 0, closed.Year, closed.Month, number}, {CInt(logged("REPORT_TYPE")), CInt(logged("VBK_TYPE")), CInt(logged("YEAR")), CInt(logged("MONTH")), CInt(logged("ARJ_NPP"))})
     End Sub
 
-    ' 13.19 4927-У (скрыт) → ВБК (контракты), пункт 14: for the last decade of March 2021 the UK with a payment on 21.03.2021
+    ' 13.19 4927-У (скрыт) → ВБК (контракты), пункт 14: for the last decade (21-31) of March 2021 the UK with a payment on 28.03.2021
     ' is listed (VBK_LIST_TO_CB_S8A) and gets its VBK under the 4927-У name, found valid in the protocol, logged as sent (report type 0) and packed into the
     ' day's archive in the chosen folder. (The credit agreements' item takes the same path.)
     <Fact>
     Public Sub VbkPoint14_WritesTheSelectedUksVbkAndLogsIt()
         Dim nPs As String = Nothing, psID As Integer
         Dim client = ClientWithUk(nPs, psID, #2/1/2021#)
-        Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@PS_ID", psID, "@NPP", 1, "@D_REFER", New Date(2021, 3, 21),
+        Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@PS_ID", psID, "@NPP", 1, "@D_REFER", New Date(2021, 3, 28),
                "@DIRECTION", "1", "@KODOP", "10100", "@VALP", "840", "@SUMP", 2500D, "@VALK", "840", "@SUMK", 2500D, "@KODS", "276", "@PRIZ_138", "2")
         Dim folder = NewFolder(), protocols = NewFolder()
         Dim main = MainWindow()
