@@ -193,6 +193,8 @@ Public Class SqlStore
                     Return refused
                 End If
             End If
+            ' STAT_INSERT: a statistical form received is kept with the client and UK of its UK number (@N_PC), which it answers.
+            If name = "STAT_INSERT" Then UkOfNumber(passed)
             ' The kinds of contracts are read by type (VK.Vid_KontrRead): 0 all, 1 contracts, 2 credit agreements (3, 4: NarrowedBy); PS_SELECT @TYPE 0 all.
             If (name = "VID_KONTR_SELECT" OrElse name = "PS_SELECT") AndAlso passed.ContainsKey("TYPE") AndAlso Normal(passed("TYPE")) = "0" Then passed.Remove("TYPE")
             Dim narrow = NarrowedBy(name, info, passed)
@@ -323,6 +325,15 @@ Public Class SqlStore
             If name = "LOG_IN_OUT_SELECT" AndAlso res.Sets.Count > 0 Then CodeNames(res.Sets(0))
             If name = "XML_VBK_ZAPROS_DFMVK_SELECT" AndAlso selected IsNot Nothing Then VbkRequestArchiveStatus(res.Sets(0), selected, passed)
             If (name = "SPR_CONFIRM_SELECT_SPD" OrElse name = "SPR_VAL_OPR_SELECT_SVO") AndAlso res.Sets.Count > 0 Then OnePerCertificate(res.Sets(0))
+            ' SPR_SELECT_BY_RESIDENT_ID (16.20): its certificates of currency operations (SPR_VAL_OPR) are of the kind «СВО» and carry
+            ' no UK number, which the list gives the certificates of supporting documents only.
+            If name = "SPR_SELECT_BY_RESIDENT_ID" AndAlso res.Sets.Count > 0 Then
+                For Each row In res.Sets(0).Rows
+                    For Each c In {"SPR_TYPE", "N_PS", "D_PS"}.Where(Function(x) res.Sets(0).Columns.Contains(x))
+                        row(res.Sets(0).Columns.IndexOf(c)) = If(c = "SPR_TYPE", CObj("СВО"), DBNull.Value)
+                    Next
+                Next
+            End If
             ' An electronic copy's NAME_PATH_URL, as its lists show it: the path or URL, else the name of the file kept here.
             If tableName = "GRAFIC_FILES" AndAlso res.Sets.Count > 0 Then
                 Dim url = res.Sets(0).Columns.IndexOf("NAME_PATH_URL"), p = res.Sets(0).Columns.IndexOf("PATH"), n = res.Sets(0).Columns.IndexOf("NAME_FILE")
@@ -1953,12 +1964,9 @@ Public Class SqlStore
     ''' the client and UK of the bank whose UK number is @N_PC (0 and 0 when there is none), which it answers.</summary>
     Private Function GtdInsert(args As List(Of SqlArg)) As CallResult
         Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#") AndAlso Not IsStatus(a.Name)).ToDictionary(Function(a) a.Name, Function(a) Typed(a.Name, a.Value), StringComparer.OrdinalIgnoreCase)
-        Dim t As Table = Nothing, ps As Table = Nothing
+        Dim t As Table = Nothing
         If Not tables.TryGetValue("GTD", t) Then t = New Table()
-        Dim uk = If(tables.TryGetValue("PS", ps), ps.Rows.FirstOrDefault(Function(r) (TypeOf Cell(r, "BANK_ID") Is DBNull OrElse Normal(Cell(r, "BANK_ID")) = Normal(passed("BANK_ID"))) AndAlso
-                                                                   passed.ContainsKey("N_PC") AndAlso Normal(Cell(r, "N_PS")) = Normal(passed("N_PC"))), Nothing)
-        passed("RESIDENT_ID") = If(uk Is Nothing, CObj(0), Cell(uk, "RESIDENT_ID"))
-        passed("PS_ID") = If(uk Is Nothing, CObj(0), Cell(uk, "PS_ID"))
+        UkOfNumber(passed)
         If passed.ContainsKey("GTD_ID") Then t.Rows.RemoveAll(Function(r) Normal(Cell(r, "BANK_ID")) = Normal(passed("BANK_ID")) AndAlso Normal(Cell(r, "GTD_ID")) = Normal(passed("GTD_ID")))
         AddRow("GTD", t, New Dictionary(Of String, Object)(passed, StringComparer.OrdinalIgnoreCase))
         Dim res As New CallResult()
@@ -1971,6 +1979,16 @@ Public Class SqlStore
         Next
         Return res
     End Function
+
+    ''' <summary>The client and UK (RESIDENT_ID, PS_ID) of the bank's UK whose number is the passed @N_PC, put among the
+    ''' passed values (0 and 0 when there is none): a DT or statistical form received from the FTS names its UK so.</summary>
+    Private Sub UkOfNumber(passed As Dictionary(Of String, Object))
+        Dim ps As Table = Nothing
+        Dim uk = If(tables.TryGetValue("PS", ps), ps.Rows.FirstOrDefault(Function(r) (TypeOf Cell(r, "BANK_ID") Is DBNull OrElse Normal(Cell(r, "BANK_ID")) = Normal(passed("BANK_ID"))) AndAlso
+                                                                   passed.ContainsKey("N_PC") AndAlso Normal(Cell(r, "N_PS")) = Normal(passed("N_PC"))), Nothing)
+        passed("RESIDENT_ID") = If(uk Is Nothing, CObj(0), Cell(uk, "RESIDENT_ID"))
+        passed("PS_ID") = If(uk Is Nothing, CObj(0), Cell(uk, "PS_ID"))
+    End Sub
 
     ''' <summary>The working folders (table TUNER_PATH: BANK_ID, NAME, PATH). TUNER_PATH_SAVE keeps @PATH under @BANK_ID
     ''' and @NAME (BANK_ID 0: for every bank), TUNER_PATH_SAVE_ALL_BANKS under each bank; TUNER_PATH_SELECT_BY_NAME
@@ -2291,7 +2309,7 @@ Public Class SqlStore
 
     ''' <summary>A column a row does not keep that the selecting procedures join: names by code (types of clients, of
     ''' counterparties and of accounts, countries, currencies, the client's residence), the row's short name for lists, the
-    ''' counterparty's name and country, a UK's contract columns, the UK's and the client's columns of their records, a group's number of clients (RESIDENTS_COUNT), the last version of a contract (LAST_DOG_NPP) and
+    ''' counterparty's name (a contract's too: IN_PART_NAMEP) and country, a UK's contract columns, the UK's and the client's columns of their records, a group's number of clients (RESIDENTS_COUNT), the last version of a contract (LAST_DOG_NPP) and
     ''' whether its kind is a contract's (IS_CONTRACT: 1, a credit agreement's 0; a UK's from its contract, else from the
     ''' kind digit of its number); any other is NULL (RC 0, messages empty).</summary>
     Private Function Joined(column As String, r As Dictionary(Of String, Object)) As Object
@@ -2323,8 +2341,8 @@ Public Class SqlStore
                 Return Lookup("VALW", "KOD", If(TypeOf code Is DBNull, Cell(r, "KODV"), code), "NAMEV")
             Case "KODV_NAME"
                 Return Lookup("VALW", "KOD", Cell(r, "KODV"), "NAMEV")
-            Case "NAMEP", "KODS"
-                Return Lookup("IN_PART", "PARTNER_ID", Value(r, "PARTNER_ID"), column)
+            Case "NAMEP", "KODS", "IN_PART_NAMEP"
+                Return Lookup("IN_PART", "PARTNER_ID", Value(r, "PARTNER_ID"), column.ToUpperInvariant().Replace("IN_PART_", ""))
             Case "F2_R3_G10___F2_R3_1_G9"
                 Return Value(r, "F2_R3_G10")
             Case "NAMEVID"

@@ -22,6 +22,8 @@ Public Class Jobs05_ContractsTests
 
             Assert.Equal({a, b}, Listed(frm.Table))
             Assert.Contains(MDI.CurrentID.DOG_ID, {a, b})
+            ' Each names its counterparty.
+            Assert.All(CType(frm.Table, DataGridView).Rows.Cast(Of DataGridViewRow), Sub(r) Assert.Equal("Lieferant GmbH", r.Cells("IN_PART_NAMEP").FormattedValue))
         End Using
     End Sub
 

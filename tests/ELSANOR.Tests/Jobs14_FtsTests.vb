@@ -140,7 +140,7 @@ Public Class Jobs14_FtsTests
         Dim nEs = CLng(Date.Now.Ticks Mod 1000000000L) * 10
         Dim nPc = "2402" & (nEs Mod 9000 + 1000) & "/1000/0000/1/1"
         Dim resident = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Экспортёр»", "@NAMER_FOR_LIST", "ООО «Экспортёр»")
-        Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", resident, "@N_PS", nPc)
+        Dim uk = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", resident, "@N_PS", nPc)
         Dim foreign = StatEs(esDir, nEs, "2000", nPc)
         Dim ours = StatEs(esDir, nEs + 1, "1000", nPc)
         Dim listed As New List(Of String)
@@ -179,8 +179,12 @@ Public Class Jobs14_FtsTests
         Assert.Equal({"0", "1"}, {CStr(ourRow("REZ_ESSF")), CStr(foreignRow("REZ_ESSF"))})
         Assert.Equal(New String() {}, Rows(db.ConnectionString(), "STAT_ES_ERROR_SELECT", "@STAT_ARJ_FTS_DETAILS_ID", ourRow("STAT_ARJ_FTS_DETAILS_ID")).Rows.Cast(Of DataRow).Select(Function(r) r("KOD").ToString()).ToArray())
         Assert.Equal({"16"}, Rows(db.ConnectionString(), "STAT_ES_ERROR_SELECT", "@STAT_ARJ_FTS_DETAILS_ID", foreignRow("STAT_ARJ_FTS_DETAILS_ID")).Rows.Cast(Of DataRow).Select(Function(r) r("KOD").ToString()).ToArray())
-        ' The statistical form of the right bank's ES is stored.
-        Assert.Contains(Rows(db.ConnectionString(), "STAT_SELECT").Rows.Cast(Of DataRow), Function(r) r("STAT_ARJ_FTS_DETAILS_ID").ToString() = CStr(ourRow("STAT_ARJ_FTS_DETAILS_ID")) AndAlso r("N_PC").ToString() = nPc)
+        ' The statistical form of the right bank's ES is stored for the UK of its number and that UK's client, with its G10
+        ' list, and makes the UK's PD.
+        Dim form = Rows(db.ConnectionString(), "STAT_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("STAT_ARJ_FTS_DETAILS_ID").ToString() = CStr(ourRow("STAT_ARJ_FTS_DETAILS_ID")))
+        Assert.Equal({nPc, CStr(resident), CStr(uk)}, {CStr(form("N_PC")), CStr(form("RESIDENT_ID")), CStr(form("PS_ID"))})
+        Assert.Equal({"K-1"}, Rows(db.ConnectionString(), "STAT_G10_SELECT", "@STAT_ID", form("STAT_ID")).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("G10_NUMD"))).ToArray())
+        Assert.Equal({CStr(form("STAT_ID"))}, Rows(db.ConnectionString(), "UK_PD_SELECT", "@PS_ID", uk).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("STAT_ID"))).ToArray())
 
         For Each row In {ourRow, foreignRow}
             Dim kvit = Path.Combine(kvitDir, CStr(Rows(db.ConnectionString(), "STAT_ARJ_FTS_DETAILS_SELECT", "@NFILE_ESSF", row("NFILE_ESSF")).Rows(0)("KVIT_FILENAME")))
@@ -431,7 +435,7 @@ Public Class Jobs14_FtsTests
     End Sub
 
     ' 14.9 Список принятых из ФТС России ЭС со статистическими формами: the forms received by 14.7 (their time of
-    ' correction UPD_SF as the message gives it) are listed and unloaded to Excel.
+    ' correction UPD_SF as the message gives it) are listed for the client of their UK and unloaded to Excel.
     <Fact>
     Public Sub StatFormsList_ListsAndUnloadsToExcel()
         ReadBCCASSET()
@@ -460,10 +464,10 @@ Public Class Jobs14_FtsTests
             End Using
             Using answers = New ModalAnswers().Answer(Of FrmSF_LOAD_REPORT)(
                 Sub(f)
-                    f.cmbResidents.SelectedIndex = 0
+                    f.cmbResidents.SelectedIndex = f.cmbResidents.FindString("ООО «СФ»")
                     f.btnPrint.PerformClick()
                     For Each r As DataGridViewRow In f.gridSF.Rows
-                        listed.Add(CStr(r.Cells("REGNUM").FormattedValue))
+                        listed.Add(CStr(r.Cells("REGNUM").FormattedValue) & " " & CStr(r.Cells("NAMER").FormattedValue))
                     Next
                     f.btnExcel.PerformClick()
                 End Sub)
@@ -475,7 +479,8 @@ Public Class Jobs14_FtsTests
             Common.gPathToFTS_347PP_KVIT = kept(1)
             Common.gPathProtokol = kept(2)
         End Try
-        Assert.Contains(regnum, listed)
+        ' The client chosen is that of the form's UK (its name in the list).
+        Assert.Contains(regnum & " ООО «СФ»", listed)
         Dim written = Directory.GetFiles(Path.GetTempPath(), "Книга*.xlsx").Except(before).Where(
             Function(f)
                 Using book As New ClosedXML.Excel.XLWorkbook(f)

@@ -122,15 +122,20 @@ Public Class Jobs16_MoreTests
             CloseMainWindow()
         End Try
     End Sub
-    ' 16.20 Stream printing of certificates to files: the client's chosen SVO is exported as a PDF named after the
-    ' client's INN, the date it was presented and its number into the chosen folder.
+    ' 16.20 Stream printing of certificates to files: the client's chosen SVO (one under a UK, one under none) are
+    ' listed as SVO and exported as PDFs named after the client's INN, the date presented and their numbers into the
+    ' chosen folder.
     <Fact>
     Public Sub StreamPrintCertificates_ExportsTheChosenSvoToAFile()
         Dim name = "ООО «Справки " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
         Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@NAMER_S", name,
                             "@INN", "7701000020", "@TYPE", "U")
-        Insert(db.ConnectionString(), "SPR_VAL_OPR_INSERT", "@VO_ID", "@RESIDENT_ID", client, "@SPR_ID", 7, "@PRIZ_138", "2", "@N_UVED", "1",
-               "@D_SPR", New Date(2026, 3, 5), "@D_PRED", New Date(2026, 3, 6), "@NPP", 1, "@DIRECTION", "1", "@KODOP", "10100", "@VALP", "840", "@SUMP", 10D)
+        Dim uk = NewUk(client, "26030001/1000/0000/1/1")
+        For Each spr In {7, 8}
+            Insert(db.ConnectionString(), "SPR_VAL_OPR_INSERT", "@VO_ID", "@RESIDENT_ID", client, "@SPR_ID", spr, "@PS_ID", If(spr = 8, CObj(uk), DBNull.Value), "@PRIZ_138", "2", "@N_UVED", "1",
+                   "@D_SPR", New Date(2026, 3, 5), "@D_PRED", New Date(2026, 3, 6), "@NPP", 1, "@DIRECTION", "1", "@KODOP", "10100", "@VALP", "840", "@SUMP", 10D)
+        Next
+        Dim kinds As New List(Of String)
         Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "svo_" & Guid.NewGuid().ToString("N"))
         Dim main = MainWindow()
         Try
@@ -140,7 +145,10 @@ Public Class Jobs16_MoreTests
                         f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(name)
                         f.chkSPR_First.Checked = True
                         f.BtnFilter.PerformClick()
-                        f.gridSPR.ChooseRow(f.gridSPR.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("SPR_ID").Value) = 7).Index, True)
+                        For Each r In f.gridSPR.Rows.Cast(Of DataGridViewRow)
+                            f.gridSPR.ChooseRow(r.Index, True)
+                            kinds.Add(r.Cells("SPR_TYPE").FormattedValue & " " & r.Cells("SPR_ID").FormattedValue)
+                        Next
                         f.ChkPrintToFile.Checked = True
                         f.tbPathToFile.Text = folder
                         f.chkCreateDirectory.Checked = False
@@ -150,7 +158,8 @@ Public Class Jobs16_MoreTests
                 Run(main, "mnuStreamingPrintSPD_Click")
                 Assert.Contains(answers.Texts, Function(t) t.Contains("Потоковая печать документов выполнена"))
             End Using
-            Assert.True(IO.File.Exists(IO.Path.Combine(folder, "SVO_7701000020_20260306_7.pdf")), String.Join(", ", IO.Directory.GetFiles(folder)))
+            Assert.Equal({"СВО 7", "СВО 8"}, kinds.ToArray())
+            Assert.Equal({"SVO_7701000020_20260306_7.pdf", "SVO_7701000020_20260306_8.pdf"}, IO.Directory.GetFiles(folder).Select(Function(f) IO.Path.GetFileName(f)).OrderBy(Function(f) f).ToArray())
         Finally
             CloseMainWindow()
             If IO.Directory.Exists(folder) Then IO.Directory.Delete(folder, True)
