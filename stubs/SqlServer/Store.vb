@@ -270,6 +270,10 @@ Public Class SqlStore
                         current("ES_NO_FOR_DAY") = 1 + t.Rows.Where(Function(r) Not TypeOf Cell(r, "ES_D_CREATE") Is DBNull AndAlso TdsType.ToDate(Cell(r, "ES_D_CREATE")).Date = day).Count()
                     End If
                     If name = "DOGOVOR_INSERT" Then newKey = ContractVersion(t, current)
+                    ' A VBK payment or PD inserted without its number in the VBK (NPP_VBK NULL) is its UK's next line.
+                    If (tableName = "OPLATA_VBK" OrElse tableName = "SPR_CONFIRM_VBK") AndAlso current.ContainsKey("NPP_VBK") AndAlso TypeOf current("NPP_VBK") Is DBNull Then
+                        current("NPP_VBK") = CInt(1 + t.Rows.Where(Function(x) Normal(Cell(x, "PS_ID")) = Normal(Cell(current, "PS_ID"))).Select(Function(x) Amount(Cell(x, "NPP_VBK"))).DefaultIfEmpty(0).Max())
+                    End If
                     If name = "PR211_ARJ_INSERT" Then FnsArchiveName(t, current, passed)
                     AddRow(tableName, t, current)
                     If name = "UK_INSERT" AndAlso passed.ContainsKey("D_OFORM_PEREVOD") Then CurrentRegistration(current, passed)
@@ -346,8 +350,9 @@ Public Class SqlStore
                     Dim link = info.Links(s), lt As Table = Nothing
                     Dim owners = selected.Select(Function(r) Normal(Cell(r, link(1)))).Where(Function(v) v <> ChrW(0)).ToList()
                     If tables.TryGetValue(link(0), lt) Then
+                        ' (ID, the key of the list's rows in the program's grid, is the row's number in the set, as the database's list numbers it.)
                         For Each r In lt.Rows.Where(Function(x) owners.Contains(Normal(Cell(x, link(1)))))
-                            rs.Rows.Add(cols.Select(Function(c) Cell(r, c)).ToArray())
+                            rs.Rows.Add(cols.Select(Function(c) If(c.Equals("ID", StringComparison.OrdinalIgnoreCase), CObj(rs.Rows.Count + 1), Cell(r, c))).ToArray())
                         Next
                     End If
                 ElseIf selected IsNot Nothing AndAlso info.Table <> "" Then
@@ -355,8 +360,9 @@ Public Class SqlStore
                     For Each r In selected
                         rs.Rows.Add(cols.Select(Function(c) Cell(r, c)).ToArray())
                     Next
-                ElseIf s = 0 OrElse Not name.EndsWith("_CHECK_EXISTS") Then
-                    ' (A *_CHECK_EXISTS check answers RC = 0 and, in its later sets, nothing missing: no rows.)
+                ElseIf (s = 0 OrElse Not name.EndsWith("_CHECK_EXISTS")) AndAlso Not (name.EndsWith("_CHECK_VIOLATIONS") AndAlso cols.Contains("VIOLATION_ID")) Then
+                    ' (A *_CHECK_EXISTS check answers RC = 0 and, in its later sets, nothing missing: no rows; a *_CHECK_VIOLATIONS
+                    ' list of the violations found has none: no rule data is kept here to find one.)
                     rs.Rows.Add(cols.Select(Function(c) Answer(c, key, newKey, current, passed)).ToArray())
                 End If
                 res.Sets.Add(rs)

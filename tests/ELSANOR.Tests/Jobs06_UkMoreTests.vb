@@ -106,6 +106,36 @@ Public Class Jobs06_UkMoreTests
         End Using
     End Sub
 
+    ''' <summary>A re-registration added on the card's tab «Сведения о внесении изменений», the card saved, then its note changed and saved again.</summary>
+    <Fact>
+    Public Sub ReRegisterUK_ThenSaveTheCardTwice_StoresBoth() ' 6.4
+        Using jobs As New DocumentJobs(db)
+            Dim a = Registered(jobs, "24020001/1481/0000/1/1")
+            Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+            Dim changes As String() = Nothing
+
+            jobs.Driving(Of FrmUK_Contract)(Sub() frm.Edit(),
+                Sub(card) OnCard(card, Sub()
+                                           WhenOpen(Of FrmUK_Pereof)(
+                                               Sub(change)
+                                                   Field(change, "tbN_DOC_PEREOF").Text = "ДС-1"
+                                                   DocumentJobs.Handler(change, "btnSave_Click", change, EventArgs.Empty)
+                                                   If Not change.IsDisposed Then change.Close()
+                                               End Sub)
+                                           DocumentJobs.Handler(card, "btnAddPereof_Click", card, EventArgs.Empty)
+                                           DocumentJobs.Handler(card, "btnSave_Click", card, EventArgs.Empty)
+                                           Field(card, "tbPRIM").Text = "изменено"
+                                           DocumentJobs.Handler(card, "btnSave_Click", card, EventArgs.Empty)
+                                           ' The card reread from the database after the save: the re-registration once.
+                                           changes = CType(Field(card, "gridPereof"), DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("N_DOC_PEREOF").Value)).ToArray()
+                                       End Sub), DialogResult.Yes)
+
+            Assert.Equal({"Изменения внесены в базу данных.", "Изменения внесены в базу данных."}, jobs.Messages)
+            Assert.Equal("изменено", CStr(jobs.Rows("UK_SELECT", "@PS_ID", a).Rows(0)("PRIM")))
+            Assert.Equal({"ДС-1"}, changes)
+        End Using
+    End Sub
+
     ''' <summary>A dialog of type T the program opens, handled once by the user's step.</summary>
     Friend Shared Sub WhenOpen(Of T As Form)(work As System.Action(Of T))
         Dim watch As New Timer With {.Interval = 100}
@@ -266,7 +296,7 @@ Public Class Jobs06_UkMoreTests
     End Sub
 
     <Fact>
-    Public Sub PaymentFromATransferredVBK_IsAddedToSectionII() ' 6.6, and «изменить» opens it filled
+    Public Sub PaymentFromATransferredVBK_IsAddedToSectionIIAndChanged() ' 6.6, «изменить» opens it filled and saves the change
         Using jobs As New DocumentJobs(db)
             Dim a = Registered(jobs, "24020001/1481/0000/1/1")
             Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
@@ -299,16 +329,20 @@ Public Class Jobs06_UkMoreTests
                                            WhenOpen(Of FrmOplata_VBKD)(
                                                Sub(payment)
                                                    edited = Field(payment, "tbSUMP").Text & " " & Field(payment, "cmbVALP").Text
-                                                   payment.Close()
+                                                   Field(payment, "tbSUMP").Text = "90,00"
+                                                   Field(payment, "tbSUMK").Text = "90,00"
+                                                   DocumentJobs.Handler(payment, "btnSave_Click", payment, EventArgs.Empty)
+                                                   If Not payment.IsDisposed Then payment.Close()
                                                End Sub)
                                            DocumentJobs.Handler(card, "btnEditOplata_Click", card, EventArgs.Empty)
                                        End Sub), DialogResult.Yes)
 
-            Assert.Equal({"Платеж добавлен."}, jobs.Messages)
+            Assert.Equal({"Платеж добавлен.", "Изменения внесены в базу данных."}, jobs.Messages)
             Dim added = jobs.Rows("OPLATA_VBK_SELECT", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a).Rows.Cast(Of DataRow).Single()
             Assert.Equal("11100", CStr(added("KODOP")).Trim())
             Assert.Equal("2629/0000", CStr(added("REGNB")))
             Assert.Equal("100,00 840", edited)
+            Assert.Equal(90D, CDec(added("SUMP")))
         End Using
     End Sub
 
@@ -347,7 +381,7 @@ Public Class Jobs06_UkMoreTests
     End Sub
 
     <Fact>
-    Public Sub DocumentFromATransferredVBK_IsAddedToSectionIII() ' 6.6
+    Public Sub DocumentFromATransferredVBK_IsAddedToSectionIIIAndChanged() ' 6.6
         Dim listed As String() = Nothing
         Using jobs As New DocumentJobs(db)
             Dim a = Registered(jobs, "24020001/1481/0000/1/1")
@@ -375,15 +409,27 @@ Public Class Jobs06_UkMoreTests
                                                End Sub)
                                            DocumentJobs.Handler(card, "mnuOtherBank_Click", card, EventArgs.Empty)
                                            ' The card's PD grid lists it, as a PD of a transferred VBK (PD_TYPE 1).
-                                           listed = CType(Field(card, "gridPD"), DataGridView).Rows.Cast(Of DataGridViewRow).
+                                           Dim grid = CType(Field(card, "gridPD"), DataGridView)
+                                           listed = grid.Rows.Cast(Of DataGridViewRow).
                                                Select(Function(r) CStr(CType(r.DataBoundItem, DataRowView)("PD_TYPE")) & " " & CStr(CType(r.DataBoundItem, DataRowView)("N_GTD"))).ToArray()
+                                           ' «Изменить»: its sums changed and saved.
+                                           grid.CurrentCell = grid.Rows(0).Cells("PD_ID")
+                                           WhenOpen(Of FrmSPR_CONFIRM_VBKD)(
+                                               Sub(document)
+                                                   Field(document, "tbSUMP").Text = "90,00"
+                                                   Field(document, "tbSUMK").Text = "90,00"
+                                                   DocumentJobs.Handler(document, "btnSave_Click", document, EventArgs.Empty)
+                                                   If Not document.IsDisposed Then document.Close()
+                                               End Sub)
+                                           DocumentJobs.Handler(card, "btnEditPD_Click", card, EventArgs.Empty)
                                        End Sub), DialogResult.Yes)
 
             Assert.Equal({"1 А-1"}, listed)
-            Assert.Equal("Подтверждающий документ добавлен.", jobs.Messages.Last())
+            Assert.Equal({"Подтверждающий документ добавлен.", "Изменения внесены в базу данных."}, jobs.Messages.Skip(jobs.Messages.Count - 2))
             Dim added = jobs.Rows("SPR_CONFIRM_VBK_SELECT", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a).Rows.Cast(Of DataRow).Single()
             Assert.Equal("02_3", CStr(added("KODD")).Trim())
             Assert.Equal("2629/0000", CStr(added("REGNB")))
+            Assert.Equal(90D, CDec(added("SUMP")))
         End Using
     End Sub
 
