@@ -234,6 +234,9 @@ Public Class SqlStore
                     Dim rows = t.Rows.Where(Function(r) Matches(r, passed, t) AndAlso narrow(r)).ToList()
                     ' ZAIM_SELECT: a credit UK's loans are those its card keeps (UK_ZAIM), besides a passport's (ZAIM).
                     If name = "ZAIM_SELECT" AndAlso tables.ContainsKey("UK_ZAIM") Then rows.AddRange(tables("UK_ZAIM").Rows.Where(Function(r) Matches(r, passed, tables("UK_ZAIM")) AndAlso narrow(r)))
+                    ' RESIDENTS_GROUP_SELECT_181 (the main window's groups) lists first the standard group «Все Клиенты Банка» (-1, no filter).
+                    If name = "RESIDENTS_GROUP_SELECT_181" Then rows.Insert(0, New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {
+                        {"GROUP_ID", -1}, {"BANK_ID", If(passed.ContainsKey("BANK_ID"), passed("BANK_ID"), DBNull.Value)}, {"GROUP_NAME", "Все Клиенты Банка"}, {"GROUP_PUBLIC", True}, {"GROUP_CONTROL", False}, {"GROUP_RESIDENTS", False}})
                     Dim cols As New List(Of String)
                     If info.Sets.Count > 0 Then cols.AddRange(info.Sets(0))
                     cols.AddRange(t.Columns.Where(Function(c) Not cols.Contains(c, StringComparer.OrdinalIgnoreCase)))
@@ -2143,6 +2146,17 @@ Public Class SqlStore
                 Select(Function(m) Normal(Cell(m, "PS_ID"))))
             rules.Add(Function(r) Not done.Contains(Normal(Cell(r, "PS_ID"))))
         End If
+        ' RESIDENTS_SELECT @GROUP_ID (the main window's «Группа») the group's members (-1, the standard group: all),
+        ' RESIDENTS_GROUP_SELECT_BY_RESIDENT_ID (the client card's groups) the groups of @RESIDENT_ID: by RESIDENTS_GROUPS.
+        If name = "RESIDENTS_SELECT" OrElse name = "RESIDENTS_GROUP_SELECT_BY_RESIDENT_ID" Then
+            Dim by = If(name = "RESIDENTS_SELECT", "GROUP_ID", "RESIDENT_ID"), listed = If(name = "RESIDENTS_SELECT", "RESIDENT_ID", "GROUP_ID")
+            Dim v = take(by), members As Table = Nothing
+            If v IsNot Nothing AndAlso v <> "0" AndAlso v <> "-1" Then
+                Dim kept = New HashSet(Of String)(If(tables.TryGetValue("RESIDENTS_GROUPS", members), members.Rows, New List(Of Dictionary(Of String, Object))).
+                    Where(Function(m) Normal(Cell(m, by)) = v).Select(Function(m) Normal(Cell(m, listed))))
+                rules.Add(Function(r) kept.Contains(Normal(Cell(r, listed))))
+            End If
+        End If
         Dim has = Function(r As Dictionary(Of String, Object), c As String) Not TypeOf Cell(r, c) Is DBNull AndAlso TdsType.ToText(Cell(r, c)).Trim() <> "" AndAlso Normal(Cell(r, c)) <> "0"
         For Each f In {"BLOCK_STATUS:BLOCK", "FLAG_DOGOVOR:DOG_ID", "FLAG_UK:PS_ID", "FLAG_SPD:SPR_ID", "FLAG_KOR:KOR", "FLAG_STATUS:D_CLOSE"}
             Dim column = f.Split(":"c)(1), v = take(f.Split(":"c)(0))
@@ -2345,6 +2359,7 @@ Public Class SqlStore
                 If r.ContainsKey("VIOLATION_TYPE") AndAlso Not r.ContainsKey(column) Then Return Lookup("TYPES_VIOLATIONS", "VIOLATION_TYPE", Cell(r, "VIOLATION_TYPE"), If(column.ToUpperInvariant() = "NPA", "NAME_REGULATORY_ACT", column))
             Case "RESIDENTS_COUNT", "RESIDENTS_COUNT_NSET"
                 Dim members As Table = Nothing
+                If Normal(Cell(r, "GROUP_ID")) = "-1" AndAlso tables.TryGetValue("RESIDENTS", members) Then Return members.Rows.Where(Function(x) Normal(Cell(x, "BANK_ID")) = Normal(Cell(r, "BANK_ID"))).Count()
                 Return If(tables.TryGetValue("RESIDENTS_GROUPS", members), members.Rows.Where(Function(x) Normal(Cell(x, "GROUP_ID")) = Normal(Cell(r, "GROUP_ID"))).Count(), 0)
         End Select
         If ContractColumns.Contains(column.ToUpperInvariant()) AndAlso r.ContainsKey("PS_ID") AndAlso Not TypeOf Cell(r, "DOG_ID") Is DBNull Then

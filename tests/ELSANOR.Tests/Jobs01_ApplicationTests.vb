@@ -223,6 +223,46 @@ Public Class Jobs01_ApplicationTests
         End Try
     End Sub
 
+    ' 1.2, 3.3 A group whose member is chosen in its editor: chosen in the main window's «Группа», «Клиенты Банка» lists
+    ' only its member («Все Клиенты Банка» all again); a client's card names only the groups the client is in.
+    <Fact>
+    Public Sub PickWorkingContext_GroupComboNarrowsTheClients()
+        Dim tag = Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim alfa = SavedClient(db.ConnectionString(), "ООО Альфа " & tag), beta = SavedClient(db.ConnectionString(), "ООО Бета " & tag)
+        Dim cards As New List(Of String)
+        Dim main = MainWindow()
+        Try
+            ShowMain(main)
+            Using answers = New ModalAnswers().Answer(Of FrmEDIT_GROUP)(
+                Sub(f)
+                    f.tbGROUP_NAME.Text = "Импортёры " & tag
+                    f.gridResidents.ChooseRow(f.gridResidents.GetFirstRowIndex(New PrimaryKey From {{"RESIDENT_ID", beta}}, 0), True)
+                    f.btnSave.PerformClick()
+                End Sub)
+                Run(main, "mnuGroups_Click")
+                DirectCast(main.GetMDIForm(MDI.MDIForm.Groups), MDI.IMDI).Add()
+            End Using
+            Dim listed = Function(group As String)
+                             main.cmbGroups.SelectedIndex = main.cmbGroups.FindStringExact(group)
+                             Run(main, "cmbGroups_SelectionChangeCommitted")
+                             Return main.cmbResidents.Items.Cast(Of DataRowView).Select(Function(r) CInt(r("RESIDENT_ID"))).ToList()
+                         End Function
+            Assert.Equal({beta}, listed("Импортёры " & tag))
+            Assert.Contains(alfa, listed("Все Клиенты Банка"))
+            Run(main, "mnuResidents_Click")
+            Dim register = DirectCast(main.GetMDIForm(MDI.MDIForm.Residents), FrmMDI_RESIDENTS)
+            Using answers = New ModalAnswers().Answer(Of FrmRESIDENT)(Sub(f) cards.Add(f.tbGroups.Text))
+                For Each id In {alfa, beta}
+                    register.GridResidents.SetCurrentRow(New PrimaryKey From {{"RESIDENT_ID", id}})
+                    register.Edit()
+                Next
+            End Using
+        Finally
+            CloseMainWindow()
+        End Try
+        Assert.Equal({"", "Импортёры " & tag}, cards)
+    End Sub
+
     ' 1.5 Файл → Расчёт дат: one working day after a Friday is the next Monday; working days between two dates.
     <Fact>
     Public Sub DateCalculator_AddsAndCountsWorkingDays()
