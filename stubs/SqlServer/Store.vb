@@ -118,6 +118,7 @@ Public Class SqlStore
             If name.EndsWith("_CLEAR") Then Return Cleared(name.Substring(0, name.Length - "_CLEAR".Length), args)
             If name = "RESIDENTS_GROUP_DELETE" Then Cleared("RESIDENTS_GROUPS", args)
             If name = "RESIDENTS_DELETE" AndAlso ClientInUse(args) IsNot Nothing Then Return ClientInUse(args)
+            If name = "RESIDENTS_DELETE" OrElse name = "RESIDENTS_DELETE_ALL" Then ClientRowsDeleted(args)
             If name = "SPR_CONFIRM_DELETE" Then Return DeleteCertificate(args)
             ' DOGOVOR_SELECT_NO_UK (11.37) lists the client's contracts no UK is registered on, as the contract list's «без УК» (@FLAG_UK 0).
             If name = "DOGOVOR_SELECT_NO_UK" Then args.Add(New SqlArg With {.Name = "FLAG_UK", .Value = 0})
@@ -262,7 +263,7 @@ Public Class SqlStore
                             Dim n As Long
                             If Not TypeOf v Is DBNull AndAlso Long.TryParse(TdsType.ToText(v), n) Then max = Math.Max(max, n)
                         Next
-                        newKey = CInt(max + 1)
+                        newKey = If(key.EndsWith("_ID", StringComparison.OrdinalIgnoreCase), NextKey(tableName, max), CInt(max + 1))
                         current(key) = newKey
                     End If
                     ' PR211_INSERT: the query's file is named by the prefix passed and its number in six digits (the replies
@@ -1894,6 +1895,31 @@ Public Class SqlStore
             End If
         Next
         Return Nothing
+    End Function
+
+    ''' <summary>RESIDENTS_DELETE (not refused) and RESIDENTS_DELETE_ALL (the dossier) take the client's own rows with it: those
+    ''' of its @BANK_ID + @RESIDENT_ID in every table but RESIDENTS (its row goes by key) and EVENT_LOG (the history).</summary>
+    Private Sub ClientRowsDeleted(args As List(Of SqlArg))
+        Dim client = args.FirstOrDefault(Function(a) a.Name.Equals("RESIDENT_ID", StringComparison.OrdinalIgnoreCase))
+        Dim bank = args.FirstOrDefault(Function(a) a.Name.Equals("BANK_ID", StringComparison.OrdinalIgnoreCase))
+        If client Is Nothing OrElse TypeOf client.Value Is DBNull Then Return
+        For Each kv In tables.Where(Function(x) Not {"RESIDENTS", "EVENT_LOG"}.Contains(x.Key.ToUpperInvariant()))
+            kv.Value.Rows.RemoveAll(Function(r) Normal(Cell(r, "RESIDENT_ID")) = Normal(client.Value) AndAlso
+                                        (bank Is Nothing OrElse TypeOf Cell(r, "BANK_ID") Is DBNull OrElse Normal(Cell(r, "BANK_ID")) = Normal(bank.Value)))
+        Next
+        Save()
+    End Sub
+
+    ''' <summary>The next key (*_ID) of a table, as an identity column gives it: one more than the highest of its rows and of
+    ''' the keys it gave before (kept in table IDENT_CURRENT, so in the data file), so a deleted row's key is not given again.</summary>
+    Private Function NextKey(tableName As String, max As Long) As Integer
+        Dim given As Table = Nothing
+        If Not tables.TryGetValue("IDENT_CURRENT", given) Then given = New Table() : tables("IDENT_CURRENT") = given
+        Dim last = given.Rows.FirstOrDefault(Function(r) Normal(Cell(r, "TABLE_NAME")) = Normal(tableName))
+        If last Is Nothing Then last = New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {{"TABLE_NAME", tableName.ToUpperInvariant()}} : given.Rows.Add(last)
+        last("IDENT") = CInt(Math.Max(max, Amount(Cell(last, "IDENT"))) + 1)
+        AddColumn(given, "TABLE_NAME") : AddColumn(given, "IDENT")
+        Return CInt(last("IDENT"))
     End Function
 
     ''' <summary>SPR_CONFIRM_DELETE: the PD of the certificate (the rows of every passed *_ID: @SPR_ID of the client's @PS_ID)

@@ -251,6 +251,33 @@ Public Class Jobs01_04MoreTests
         End Using
     End Sub
 
+    ' 3.4 «Удалить» of a client with an account takes the account with it; the next client typed in the card gets a new
+    ' id, and no account is listed for it.
+    <Fact>
+    Public Sub DeleteClient_TheNextClientGetsANewIdAndNoAccount()
+        Using jobs As New DocumentJobs(db)
+            Dim register = jobs.Open(Of FrmMDI_RESIDENTS)(MDI.MDIForm.Residents)
+            register.GridResidents.SetCurrentRow(New PrimaryKey From {{"RESIDENT_ID", jobs.ResidentID}})
+            jobs.Answering(Sub() register.Delete(), DialogResult.Yes, DialogResult.OK)
+            Using answers = New ModalAnswers With {.Yes = True}
+                answers.Answer(Of FrmRESIDENT)(
+                    Sub(f)
+                        f.cmbTYPE.SelectedValue = "U"
+                        Run(f, "cmbTYPE_SelectionChangeCommitted")
+                        f.cmbPR_REZ.SelectedValue = "R"
+                        Run(f, "cmbPR_REZ_SelectionChangeCommitted")
+                        f.tbNAMER.Text = "ООО «Зета»"
+                        f.tbINN.Text = "77" & New Random().Next(10000000, 99999999)
+                        f.buttonSave.PerformClick()
+                    End Sub)
+                register.Add()
+            End Using
+            Assert.True(MDI.CurrentID.RESIDENT_ID > jobs.ResidentID, String.Join(" | ", jobs.Messages))
+            Assert.Equal(0, jobs.Open(Of FrmMDI_SCHET)(MDI.MDIForm.Scheta).Table.Rows.Count)
+            Assert.Empty(jobs.Rows("SCHET_SELECT", "@RESIDENT_ID", jobs.ResidentID).Rows)
+        End Using
+    End Sub
+
     ' 4.3 «Авторизовать» on the actions toolbar authorises the current payment.
     <Fact>
     Public Sub Authorise_FromTheToolbar()
