@@ -118,6 +118,7 @@ Public Class SqlStore
             If name.EndsWith("_CLEAR") Then Return Cleared(name.Substring(0, name.Length - "_CLEAR".Length), args)
             If name = "RESIDENTS_GROUP_DELETE" Then Cleared("RESIDENTS_GROUPS", args)
             If name = "RESIDENTS_DELETE" AndAlso ClientInUse(args) IsNot Nothing Then Return ClientInUse(args)
+            If name = "RESIDENTS_DELETE" OrElse name = "RESIDENTS_DELETE_ALL" Then ClientRowsDeleted(args)
             If name = "SPR_CONFIRM_DELETE" Then Return DeleteCertificate(args)
             ' DOGOVOR_SELECT_NO_UK (11.37) lists the client's contracts no UK is registered on, as the contract list's «без УК» (@FLAG_UK 0).
             If name = "DOGOVOR_SELECT_NO_UK" Then args.Add(New SqlArg With {.Name = "FLAG_UK", .Value = 0})
@@ -236,6 +237,9 @@ Public Class SqlStore
                     Dim rows = t.Rows.Where(Function(r) Matches(r, passed, t) AndAlso narrow(r)).ToList()
                     ' ZAIM_SELECT: a credit UK's loans are those its card keeps (UK_ZAIM), besides a passport's (ZAIM).
                     If name = "ZAIM_SELECT" AndAlso tables.ContainsKey("UK_ZAIM") Then rows.AddRange(tables("UK_ZAIM").Rows.Where(Function(r) Matches(r, passed, tables("UK_ZAIM")) AndAlso narrow(r)))
+                    ' RESIDENTS_GROUP_SELECT_181 (the main window's groups) lists first the standard group «Все Клиенты Банка» (-1, no filter).
+                    If name = "RESIDENTS_GROUP_SELECT_181" Then rows.Insert(0, New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {
+                        {"GROUP_ID", -1}, {"BANK_ID", If(passed.ContainsKey("BANK_ID"), passed("BANK_ID"), DBNull.Value)}, {"GROUP_NAME", "Все Клиенты Банка"}, {"GROUP_PUBLIC", True}, {"GROUP_CONTROL", False}, {"GROUP_RESIDENTS", False}})
                     Dim cols As New List(Of String)
                     If info.Sets.Count > 0 Then cols.AddRange(info.Sets(0))
                     cols.AddRange(t.Columns.Where(Function(c) Not cols.Contains(c, StringComparer.OrdinalIgnoreCase)))
@@ -261,7 +265,7 @@ Public Class SqlStore
                             Dim n As Long
                             If Not TypeOf v Is DBNull AndAlso Long.TryParse(TdsType.ToText(v), n) Then max = Math.Max(max, n)
                         Next
-                        newKey = CInt(max + 1)
+                        newKey = If(key.EndsWith("_ID", StringComparison.OrdinalIgnoreCase), NextKey(tableName, max), CInt(max + 1))
                         current(key) = newKey
                     End If
                     ' PR211_INSERT: the query's file is named by the prefix passed and its number in six digits (the replies
@@ -1919,6 +1923,31 @@ Public Class SqlStore
         Return Nothing
     End Function
 
+    ''' <summary>RESIDENTS_DELETE (not refused) and RESIDENTS_DELETE_ALL (the dossier) take the client's own rows with it: those
+    ''' of its @BANK_ID + @RESIDENT_ID in every table but RESIDENTS (its row goes by key) and EVENT_LOG (the history).</summary>
+    Private Sub ClientRowsDeleted(args As List(Of SqlArg))
+        Dim client = args.FirstOrDefault(Function(a) a.Name.Equals("RESIDENT_ID", StringComparison.OrdinalIgnoreCase))
+        Dim bank = args.FirstOrDefault(Function(a) a.Name.Equals("BANK_ID", StringComparison.OrdinalIgnoreCase))
+        If client Is Nothing OrElse TypeOf client.Value Is DBNull Then Return
+        For Each kv In tables.Where(Function(x) Not {"RESIDENTS", "EVENT_LOG"}.Contains(x.Key.ToUpperInvariant()))
+            kv.Value.Rows.RemoveAll(Function(r) Normal(Cell(r, "RESIDENT_ID")) = Normal(client.Value) AndAlso
+                                        (bank Is Nothing OrElse TypeOf Cell(r, "BANK_ID") Is DBNull OrElse Normal(Cell(r, "BANK_ID")) = Normal(bank.Value)))
+        Next
+        Save()
+    End Sub
+
+    ''' <summary>The next key (*_ID) of a table, as an identity column gives it: one more than the highest of its rows and of
+    ''' the keys it gave before (kept in table IDENT_CURRENT, so in the data file), so a deleted row's key is not given again.</summary>
+    Private Function NextKey(tableName As String, max As Long) As Integer
+        Dim given As Table = Nothing
+        If Not tables.TryGetValue("IDENT_CURRENT", given) Then given = New Table() : tables("IDENT_CURRENT") = given
+        Dim last = given.Rows.FirstOrDefault(Function(r) Normal(Cell(r, "TABLE_NAME")) = Normal(tableName))
+        If last Is Nothing Then last = New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {{"TABLE_NAME", tableName.ToUpperInvariant()}} : given.Rows.Add(last)
+        last("IDENT") = CInt(Math.Max(max, Amount(Cell(last, "IDENT"))) + 1)
+        AddColumn(given, "TABLE_NAME") : AddColumn(given, "IDENT")
+        Return CInt(last("IDENT"))
+    End Function
+
     ''' <summary>SPR_CONFIRM_DELETE: the PD of the certificate (the rows of every passed *_ID: @SPR_ID of the client's @PS_ID)
     ''' are deleted, but a PD that came from a DT received from the FTS (its GTD_ID, as SPR_CONFIRM_INSERT_FROM_GTD keeps it)
     ''' only leaves the certificate (SPR_ID and NPP cleared); those are counted in @EXCLUDE_DT_COUNT.</summary>
@@ -2176,6 +2205,17 @@ Public Class SqlStore
                 Select(Function(m) Normal(Cell(m, "PS_ID"))))
             rules.Add(Function(r) Not done.Contains(Normal(Cell(r, "PS_ID"))))
         End If
+        ' RESIDENTS_SELECT @GROUP_ID (the main window's «Группа») the group's members (-1, the standard group: all),
+        ' RESIDENTS_GROUP_SELECT_BY_RESIDENT_ID (the client card's groups) the groups of @RESIDENT_ID: by RESIDENTS_GROUPS.
+        If name = "RESIDENTS_SELECT" OrElse name = "RESIDENTS_GROUP_SELECT_BY_RESIDENT_ID" Then
+            Dim by = If(name = "RESIDENTS_SELECT", "GROUP_ID", "RESIDENT_ID"), listed = If(name = "RESIDENTS_SELECT", "RESIDENT_ID", "GROUP_ID")
+            Dim v = take(by), members As Table = Nothing
+            If v IsNot Nothing AndAlso v <> "0" AndAlso v <> "-1" Then
+                Dim kept = New HashSet(Of String)(If(tables.TryGetValue("RESIDENTS_GROUPS", members), members.Rows, New List(Of Dictionary(Of String, Object))).
+                    Where(Function(m) Normal(Cell(m, by)) = v).Select(Function(m) Normal(Cell(m, listed))))
+                rules.Add(Function(r) kept.Contains(Normal(Cell(r, listed))))
+            End If
+        End If
         Dim has = Function(r As Dictionary(Of String, Object), c As String) Not TypeOf Cell(r, c) Is DBNull AndAlso TdsType.ToText(Cell(r, c)).Trim() <> "" AndAlso Normal(Cell(r, c)) <> "0"
         For Each f In {"BLOCK_STATUS:BLOCK", "FLAG_DOGOVOR:DOG_ID", "FLAG_UK:PS_ID", "FLAG_SPD:SPR_ID", "FLAG_KOR:KOR", "FLAG_STATUS:D_CLOSE"}
             Dim column = f.Split(":"c)(1), v = take(f.Split(":"c)(0))
@@ -2378,6 +2418,7 @@ Public Class SqlStore
                 If r.ContainsKey("VIOLATION_TYPE") AndAlso Not r.ContainsKey(column) Then Return Lookup("TYPES_VIOLATIONS", "VIOLATION_TYPE", Cell(r, "VIOLATION_TYPE"), If(column.ToUpperInvariant() = "NPA", "NAME_REGULATORY_ACT", column))
             Case "RESIDENTS_COUNT", "RESIDENTS_COUNT_NSET"
                 Dim members As Table = Nothing
+                If Normal(Cell(r, "GROUP_ID")) = "-1" AndAlso tables.TryGetValue("RESIDENTS", members) Then Return members.Rows.Where(Function(x) Normal(Cell(x, "BANK_ID")) = Normal(Cell(r, "BANK_ID"))).Count()
                 Return If(tables.TryGetValue("RESIDENTS_GROUPS", members), members.Rows.Where(Function(x) Normal(Cell(x, "GROUP_ID")) = Normal(Cell(r, "GROUP_ID"))).Count(), 0)
         End Select
         If ContractColumns.Contains(column.ToUpperInvariant()) AndAlso r.ContainsKey("PS_ID") AndAlso Not TypeOf Cell(r, "DOG_ID") Is DBNull Then
