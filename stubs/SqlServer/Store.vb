@@ -184,6 +184,15 @@ Public Class SqlStore
             For Each a In args
                 If Not a.Name.StartsWith("#") Then passed(a.Name) = a.Value
             Next
+            ' *_DELETE_REPLY (and U4498_ARHOS_DETAILS_DELETE_KVIT) delete the reply stored on the keyed row, not the row: the
+            ' file, its name and date the loaders wrote are cleared.
+            Dim replyCleared = If(name.EndsWith("_DELETE_REPLY"), {"REPLY", "REPLY_FILENAME", "D_REPLY"}, If(name.EndsWith("_DELETE_KVIT"), {"KVIT", "KVIT_FILENAME", "KVIT_DATE"}, Nothing))
+            If replyCleared IsNot Nothing Then
+                verb = "UPDATE"
+                For Each c In replyCleared
+                    passed(c) = DBNull.Value
+                Next
+            End If
             ' PS_UK_CONVERT brings back to 138-И (@PRIZ_138 1) only a contract registered before 01.03.2018; a later one: return 30.
             If name = "PS_UK_CONVERT" AndAlso passed.ContainsKey("PRIZ_138") AndAlso Normal(passed("PRIZ_138")) = "1" AndAlso passed.ContainsKey("PS_ID") Then
                 Dim registered = Lookup("PS", "PS_ID", passed("PS_ID"), "D_PS")
@@ -217,6 +226,8 @@ Public Class SqlStore
                 Next
                 Save()
             End If
+            ' U4498_ARHOS_DELETE: the archive's messages (U4498_ARHOS_DETAILS) go with it.
+            If name = "U4498_ARHOS_DELETE" AndAlso passed.ContainsKey("ARJ_ID") AndAlso tables.ContainsKey("U4498_ARHOS_DETAILS") Then tables("U4498_ARHOS_DETAILS").Rows.RemoveAll(Function(x) Normal(Cell(x, "ARJ_ID")) = Normal(passed("ARJ_ID")))
             Dim key As String = Nothing
             If tableName <> "" Then keys.TryGetValue(tableName, key)
             ' A change whose line names its own key (a receipt finds its archive by file name) looks the row up by it.
@@ -320,6 +331,9 @@ Public Class SqlStore
             End Select
 
             If current IsNot Nothing AndAlso verb <> "SELECT" AndAlso verb <> "SEL" Then Audit(tableName, verb, current, passed)
+            ' U4498_ARHOS_DETAILS_UPDATE: RETURN 10 when the archive has no message («Сведения об ЭС не найдены»).
+            If name = "U4498_ARHOS_DETAILS_UPDATE" AndAlso current Is Nothing Then res.Status = 10
+            If name.StartsWith("P788_") AndAlso (name.EndsWith("_ARJ_SELECT") OrElse name.EndsWith("_ARJ_DETAILS_SELECT_BY_FILE_ID")) AndAlso selected IsNot Nothing Then ArchiveJournal788(name, res.Sets(0), selected)
             If name = "LOG_IN_OUT_SELECT" AndAlso res.Sets.Count > 0 Then CodeNames(res.Sets(0))
             If name = "XML_VBK_ZAPROS_DFMVK_SELECT" AndAlso selected IsNot Nothing Then VbkRequestArchiveStatus(res.Sets(0), selected, passed)
             If (name = "SPR_CONFIRM_SELECT_SPD" OrElse name = "SPR_VAL_OPR_SELECT_SVO") AndAlso res.Sets.Count > 0 Then OnePerCertificate(res.Sets(0))
@@ -2291,7 +2305,7 @@ Public Class SqlStore
 
     ''' <summary>A column a row does not keep that the selecting procedures join: names by code (types of clients, of
     ''' counterparties and of accounts, countries, currencies, the client's residence), the row's short name for lists, the
-    ''' counterparty's name and country, a UK's contract columns, the UK's and the client's columns of their records, a group's number of clients (RESIDENTS_COUNT), the last version of a contract (LAST_DOG_NPP) and
+    ''' counterparty's name and country, a UK's contract columns, the UK's and the client's columns of their records, a violation's UK (SPR_PS_ID) and match to an e-copy (GF_FILES_ID_INFO), a group's number of clients (RESIDENTS_COUNT), the last version of a contract (LAST_DOG_NPP) and
     ''' whether its kind is a contract's (IS_CONTRACT: 1, a credit agreement's 0; a UK's from its contract, else from the
     ''' kind digit of its number); any other is NULL (RC 0, messages empty).</summary>
     Private Function Joined(column As String, r As Dictionary(Of String, Object)) As Object
@@ -2343,6 +2357,12 @@ Public Class SqlStore
             Case "N_ACCEPT_AKT", "D_ACCEPT_AKT", "N_PUNKT", "NPA"
                 ' A violation's norm, by its type (TYPES_VIOLATIONS).
                 If r.ContainsKey("VIOLATION_TYPE") AndAlso Not r.ContainsKey(column) Then Return Lookup("TYPES_VIOLATIONS", "VIOLATION_TYPE", Cell(r, "VIOLATION_TYPE"), If(column.ToUpperInvariant() = "NPA", "NAME_REGULATORY_ACT", column))
+            Case "SPR_PS_ID"
+                ' A violation's UK, which the violation card keeps as PS_ID.
+                If r.ContainsKey("VIOLATION_ID") Then Return Cell(r, "PS_ID")
+            Case "GF_FILES_ID_INFO"
+                ' A violation's document matched to an electronic copy (GF_FILES_ID kept): ticked.
+                If r.ContainsKey("VIOLATION_ID") Then Return Not TypeOf Cell(r, "GF_FILES_ID") Is DBNull
             Case "RESIDENTS_COUNT", "RESIDENTS_COUNT_NSET"
                 Dim members As Table = Nothing
                 Return If(tables.TryGetValue("RESIDENTS_GROUPS", members), members.Rows.Where(Function(x) Normal(Cell(x, "GROUP_ID")) = Normal(Cell(r, "GROUP_ID"))).Count(), 0)
@@ -2427,7 +2447,8 @@ Public Class SqlStore
     ''' <summary>U4498_ARHOS_MAKE_ARH_AND_ONE_OS: the violations of the passed period (@YEAR, @MONTH, @DECADE) not yet in an
     ''' archive go into a new one (RETURN 10 when there are none, 20 past 999 archives of the day @DATE_F): a U4498_ARHOS row
     ''' with the passed values, the next ARJ_ID, the next NUM_ARJ of the day, the archive's name as the form shows it
-    ''' (ARHOS, period, bank's number, day, number), the message's name (the archive's, .xml) and a plain message listing
+    ''' (ARHOS, period, bank's number, day, number), the message's name (the archive's, .xml), COUNT_OS 1 and the message's
+    ''' U4498_ARHOS_DETAILS row (its OS_ID, name and VIOLATIONS_COUNT), and a plain message listing
     ''' the violations by their stored columns (the real message's text is the database's). U4498_ARHOS_MAKE_PROTOCOL:
     ''' the archive @ARJ_ID with its creation time, performer and the period's counts, and its violations with the client,
     ''' UK and norm joined.</summary>
@@ -2466,6 +2487,7 @@ Public Class SqlStore
             row("ARJ_FILENAME") = stem & ".arj"
             row("OS_FILENAME") = stem & ".xml"
             row("COUNT_V_ALL") = chosen.Count
+            row("COUNT_OS") = 1
             Dim message As New XElement("U4498_ARHOS", New XAttribute("ARJ_ID", row("ARJ_ID")), New XAttribute("NUM_ARJ", numArj))
             For Each v In chosen
                 v("ARJ_ID") = row("ARJ_ID")
@@ -2473,6 +2495,10 @@ Public Class SqlStore
             Next
             AddColumn(violations, "ARJ_ID")
             AddRow("U4498_ARHOS", archives, row)
+            Dim details As Table = Nothing
+            If Not tables.TryGetValue("U4498_ARHOS_DETAILS", details) Then details = New Table()
+            AddRow("U4498_ARHOS_DETAILS", details, New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {
+                {"BANK_ID", Cell(row, "BANK_ID")}, {"ARJ_ID", row("ARJ_ID")}, {"OS_ID", NextId(details, "OS_ID")}, {"OS_FILENAME", row("OS_FILENAME")}, {"VIOLATIONS_COUNT", chosen.Count}})
             res = StatusAnswer(0)
             For Each k In {"ARJ_ID", "NUM_ARJ", "ARJ_FILENAME", "OS_FILENAME"}
                 res.Outputs(k) = row(k)
@@ -2653,6 +2679,33 @@ Public Class SqlStore
                 given = Path.GetExtension(TdsType.ToText(row(i)).Trim().Replace("\"c, "/"c)).TrimStart("."c)
             Next
             If given <> "" Then row(ext) = given
+        Next
+    End Sub
+
+    ''' <summary>The 788-П archive journals (P788_QUERY_ARJ_SELECT, P788_ES_ARJ_SELECT): each archive's count of its
+    ''' messages (its rows of the _DETAILS table by FILE_ID), of those sent (STATUS_CHECK NULL), accepted (0) and refused
+    ''' (1); their details (_DETAILS_SELECT_BY_FILE_ID): the status as the details window's combo names it.</summary>
+    Private Sub ArchiveJournal788(name As String, rs As ResultSet, selected As List(Of Dictionary(Of String, Object)))
+        Dim query = name.StartsWith("P788_QUERY_")
+        Dim status = Function(r As Dictionary(Of String, Object)) If(TypeOf Cell(r, "STATUS_CHECK") Is DBNull, "", Normal(Cell(r, "STATUS_CHECK")))
+        If name.EndsWith("_BY_FILE_ID") Then
+            Dim names As New Dictionary(Of String, String) From {
+                {"", If(query, "Отправлено (ожидается ЭС / Уведомление)", "Отправлено (ожидает квитанции о принятии/непринятии)")},
+                {"1", If(query, "Получено Уведомление", "Получена квитанция о непринятии")}, {"0", If(query, "Получено ЭС", "Получена квитанция о принятии")}}
+            For i = 0 To selected.Count - 1
+                If names.ContainsKey(status(selected(i))) Then rs.Rows(i)(rs.Columns.IndexOf("STATUS_CHECK_DESCR")) = names(status(selected(i)))
+            Next
+            Return
+        End If
+        Dim details As Table = Nothing
+        If Not tables.TryGetValue(If(query, "P788_QUERY_ARJ_DETAILS", "P788_ES_ARJ_DETAILS"), details) Then details = New Table()
+        For i = 0 To selected.Count - 1
+            Dim file = Normal(Cell(selected(i), "FILE_ID"))
+            Dim own = details.Rows.Where(Function(d) Normal(Cell(d, "FILE_ID")) = file).ToList()
+            For Each c In {"COUNT_ES|*", "COUNT_ES_SEND|", "COUNT_ES_ACSEPT|0", "COUNT_ES_ERROR|1"}
+                Dim p = c.Split("|"c)
+                rs.Rows(i)(rs.Columns.IndexOf(p(0))) = own.Where(Function(d) p(1) = "*" OrElse status(d) = p(1)).Count()
+            Next
         Next
     End Sub
 

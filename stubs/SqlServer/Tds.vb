@@ -240,6 +240,8 @@ Public Class TdsType
             Dim n = columnName.ToUpperInvariant()
             If n = "RC" OrElse n.EndsWith("_ID") OrElse n = "ID" OrElse n.StartsWith("COUNT") Then Return New TdsType(INTN, 4)
             If n.StartsWith("D_") OrElse n.StartsWith("DATE") Then Return New TdsType(DATETIMN, 8)
+            ' A stored reply's file (REPLY) is varbinary, also when none is stored.
+            If n = "REPLY" Then Return New TdsType(BIGVARBINARY, &HFFFF)
             Return New TdsType(NVARCHAR, 8000)
         End If
         Select Case True

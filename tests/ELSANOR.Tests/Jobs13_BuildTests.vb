@@ -19,9 +19,14 @@ Public Class Jobs13_BuildTests
         Return folder
     End Function
 
+    ''' <summary>The rows of a journal window's list (its DS).</summary>
+    Private Shared Function DsRows(f As Form) As List(Of DataRow)
+        Return CType(f.GetType().GetField("DS", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), DataSet).Tables(0).Rows.Cast(Of DataRow).ToList()
+    End Function
+
     ''' <summary>An archive journal's row of the archive made current: its DATE_O as the row and as the journal's field show it.</summary>
     Private Shared Function Shown(f As Form, grid As DataGrid, dateO As TextBox, arj As String) As String
-        Dim rows = CType(f.GetType().GetField("DS", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), DataSet).Tables(0).Rows.Cast(Of DataRow).ToList()
+        Dim rows = DsRows(f)
         Dim i = rows.FindIndex(Function(r) CStr(r("ARJ_FILENAME")) = arj)
         grid.CurrentRowIndex = i
         Return Format(rows(i)("DATE_O"), "dd.MM.yyyy") & " " & dateO.Text
@@ -323,7 +328,9 @@ Public Class Jobs13_BuildTests
     ' 13.34 788-П → ФТС → Формирование архивных файлов с электронными сообщениями: the signed message of the folder, named
     ' as the database names it (13.33), is listed, packed into the day's archive in the archive folder and registered
     ' with it; the protocol opens in notepad. 13.35: after FTS's receipt on the message is loaded (13.36, which sends it as
-    ' its text), the journal's «Детализация» shows the stored receipt and writes it back.
+    ' its text), the journal's «Детализация» shows the stored receipt and writes it back, with the message's status by
+    ' name and the archive's counts by status; «Удалить … из базы данных» there and in the journal (a notice stored on the
+    ' archive) clears the stored receipt and notice, the message and archive stay.
     <Fact>
     Public Sub CreditingArchive_PacksTheSignedMessages()
         ReadBCCASSET()
@@ -336,6 +343,9 @@ Public Class Jobs13_BuildTests
         Dim main = MainWindow()
         Dim kept = {Common.gPathToES788P_KA_Secret, Common.gPathToES788P_ARJ, Common.gPathProtokol, gPathTemp, Common.gPathToES788P_KVIT}
         Dim shownRow As String = Nothing, stored As String = Nothing, writtenBack As Byte() = Nothing
+        Dim counts As String = Nothing, status As String = Nothing, noticeShown As String = Nothing, left As Object() = Nothing, cleared As Object() = Nothing
+        Dim notice = Path.Combine(NewFolder(), "UVARH" & message)
+        File.WriteAllText(notice, "<UV/>")
         Common.gPathToES788P_KA_Secret = signed
         Common.gPathToES788P_ARJ = archives
         Common.gPathProtokol = protocols
@@ -370,14 +380,25 @@ Public Class Jobs13_BuildTests
                 Answer(Of Frm788P_ES_JOURNAL)(
                     Sub(f)
                         Shown(f, f.GridDoc, f.tbDATE_O, arj)
+                        f.tbReplyFile.Text = notice
+                        f.btnSave.PerformClick()
+                        Dim row = DsRows(f).Single(Function(r) CStr(r("ARJ_FILENAME")) = arj)
+                        counts = String.Join("/", {"COUNT_ES", "COUNT_ES_SEND", "COUNT_ES_ACSEPT", "COUNT_ES_ERROR"}.Select(Function(c) row(c).ToString()))
                         f.btnEdit.PerformClick()
+                        noticeShown = f.LblImageInDB.Text
+                        f.btnDelReplyInDB.PerformClick()
+                        cleared = New Object() {f.LblImageInDB.Text, DsRows(f).Single(Function(r) CStr(r("ARJ_FILENAME")) = arj)("REPLY")}
                     End Sub).
                 Answer(Of Frm788P_ES_JOURNAL_DETAILS)(
                     Sub(f)
                         stored = f.LblImageInDB.Text
                         Dim temp = CStr(f.GetType().GetField("strFULLNAME_FILE_FROM_DB_TEMP", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
                         If temp <> "" Then writtenBack = File.ReadAllBytes(temp)
+                        status = DsRows(f).Single()("STATUS_CHECK_DESCR").ToString()
+                        f.btnDelReplyInDB.PerformClick()
+                        left = New Object() {DsRows(f).Count, f.LblImageInDB.Text}
                     End Sub)
+                answers.Yes = True
                 Run(main, "mnu788P_ES_Journal_Click")
                 Assert.False(answers.Texts.Any(Function(t) t.Contains("Ошибка")), String.Join(" | ", answers.Texts))
             End Using
@@ -392,6 +413,11 @@ Public Class Jobs13_BuildTests
         Assert.Equal("В базе данных есть файл с Квитанцией: " & Path.GetFileName(receipt), stored)
         ' The window writes back one byte fewer than it holds (the closing zero its own Save adds).
         Assert.Equal(receiptBytes.Take(receiptBytes.Length - 1), writtenBack)
+        Assert.Equal("1/0/1/0", counts)
+        Assert.Equal("Получена квитанция о принятии", status)
+        Assert.Equal(New Object() {1, ""}, left)
+        Assert.Equal("В базе данных есть файл с уведомлением: " & Path.GetFileName(notice), noticeShown)
+        Assert.Equal(New Object() {"", DBNull.Value}, cleared)
         Dim archive = Directory.GetFiles(archives).Single()
         Assert.Contains(message, ArjListing(archive))
         Dim journal = Rows(db.ConnectionString(), "P788_ES_ARJ_SELECT").Rows
@@ -456,7 +482,7 @@ Public Class Jobs13_BuildTests
         Dim norm = Insert(db.ConnectionString(), "TYPES_VIOLATIONS_INSERT", "@VIOLATION_TYPE", "@N_ACCEPT_AKT", "173-ФЗ",
                           "@D_ACCEPT_AKT", New Date(2003, 12, 10), "@N_PUNKT", "статья 19, часть 1, пункт 1", "@NAME_REGULATORY_ACT", "Федеральный закон 173-ФЗ")
         Dim violation = Insert(db.ConnectionString(), "VIOLATIONS_INSERT", "@VIOLATION_ID", "@YEAR", "2025", "@MONTH", "06", "@DECADE", 1,
-                               "@RESIDENT_ID", client, "@PS_ID", psID, "@SPR_PS_ID", psID, "@DATE_VIOLATION", New Date(2025, 6, 5),
+                               "@RESIDENT_ID", client, "@PS_ID", psID, "@DATE_VIOLATION", New Date(2025, 6, 5),
                                "@KOD_VAL", "840", "@SUM_VIOLATION", 1000D, "@VIOLATION_TYPE", norm,
                                "@PR_USER_ADD", "Рекомендовано системой", "@PS_IV_I_ID", 1, "@VIOLATION_NPP", 1, "@PR_TO_REPORT", 1)
         Dim vbk = NewFolder(), archives = NewFolder()
@@ -516,6 +542,7 @@ Public Class Jobs13_BuildTests
                                "@RESIDENT_ID", client, "@PS_ID", psID, "@SPR_TYPE", "SPR_CONFIRM", "@PD_ID", pd, "@VIOLATION_NPP", 1)
         Dim espd = NewFolder(), archives = NewFolder()
         Dim listed As New List(Of Integer)
+        Dim ticked As Boolean
         Dim main = MainWindow()
         Dim kept = Common.gPathTemp
         Common.gPathTemp = NewFolder()
@@ -529,6 +556,7 @@ Public Class Jobs13_BuildTests
                     listed.AddRange(f.gridSPD.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("VIOLATION_ID").Value)))
                     f.gridSPD.ChooseAllRows(True)
                     f.btnCreateECopy.PerformClick()
+                    ticked = CBool(f.gridSPD.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("VIOLATION_ID").Value) = violation).Cells("FILES_ID_INFO").FormattedValue)
                     f.tbDATE_O.Text = f.tbDATE_F.Text
                     f.tbArchFolder.Text = archives
                     f.tbESPDFolder.Text = espd
@@ -545,6 +573,7 @@ Public Class Jobs13_BuildTests
             Common.gPathTemp = kept
         End Try
         Assert.Equal({violation}, listed)
+        Assert.True(ticked)
         Dim matched = Rows(db.ConnectionString(), "VIOLATIONS_SELECT", "@RESIDENT_ID", client).Rows.Cast(Of DataRow).Single()
         Dim copy = Rows(db.ConnectionString(), "GRAFIC_FILES_SELECT_BY_ID", "@RESIDENT_ID", client, "@FILES_ID", CInt(matched("GF_FILES_ID"))).Rows(0)
         Rows(db.ConnectionString(), "VIOLATIONS_DELETE", "@VIOLATION_ID", violation)
@@ -560,7 +589,7 @@ Public Class Jobs13_BuildTests
     ' database registers with its message: the message is written under its name into the day's folder, declared utf-8,
     ' packed into the registered archive in the archive folder, and the protocol lists the violation with its counts.
     ' 13.26 Журнал регистрации архивных файлов ЭС then lists that archive; «Прием ИЭС» stores the CB's IES on it, and the
-    ' archive is deleted.
+    ' archive is deleted; before, its «Детализация» lists the archive's message with its violation («Всего ЭС» 1).
     <Fact>
     Public Sub ViolationsMessage_WritesTheMessageAndPacksItIntoTheArchive()
         ReadBCCASSET()
@@ -615,7 +644,7 @@ Public Class Jobs13_BuildTests
         File.WriteAllText(Path.Combine(ies, "UV_1.xml"),
             "<UV><IDNOR>" & regnb.Substring(0, 4) & "_" & regnb.Substring(5, 4) & "</IDNOR><ARH>" & arj & "</ARH>" &
             "<REZ_ARH>Архивный файл не принят</REZ_ARH><DATE_UV>10.01.2024</DATE_UV><TIME_UV>12:00:00</TIME_UV><OPER>Петров</OPER><TEL_OPER>1</TEL_OPER></UV>")
-        Dim listed As New List(Of String), stored As DataRow = Nothing
+        Dim listed As New List(Of String), stored As DataRow = Nothing, messagesShown As New List(Of String), countOs As Object = Nothing
         main = MainWindow()
         Try
             Using answers = New ModalAnswers().
@@ -632,8 +661,12 @@ Public Class Jobs13_BuildTests
                         f.btnKVITOK.PerformClick()
                         stored = Rows(db.ConnectionString(), "U4498_ARHOS_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CInt(r("ARJ_ID")) = id)
                         grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells("ARJ_ID").Value) = id).Cells("ARJ_FILENAME")
+                        countOs = grid.CurrentRow.Cells("COUNT_OS").Value
+                        f.btnEdit.PerformClick()
                         f.btnDel.PerformClick()
-                    End Sub)
+                    End Sub).
+                Answer(Of Frm4498U_ARHOS_JOURNAL_DETAILS)(
+                    Sub(f) messagesShown.AddRange(CType(f.GridDoc, DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("OS_FILENAME").Value & " " & r.Cells("VIOLATIONS_COUNT").Value))))
                 answers.Yes = True
                 Run(main, "mnuARH_ES_Journal_Click")
                 Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("Ошибка"))
@@ -643,6 +676,8 @@ Public Class Jobs13_BuildTests
             CloseMainWindow()
         End Try
         Assert.Contains(arj, listed)
+        Assert.Equal({osName & " 1"}, messagesShown)
+        Assert.Equal(1, CInt(countOs))
         Assert.Equal({"2", "Петров", "UV_1.xml"}, {stored("KVIT_REZ_ARH").ToString(), stored("KVIT_OPER").ToString(), stored("KVIT_FILENAME").ToString()})
         Assert.DoesNotContain(Rows(db.ConnectionString(), "U4498_ARHOS_SELECT").Rows.Cast(Of DataRow), Function(r) CInt(r("ARJ_ID")) = id)
     End Sub
