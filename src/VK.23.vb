@@ -96,32 +96,33 @@ Partial Module VK
                 Exit Try
             End If
 
-            ' Every array is grown together on each row so the indexes stay aligned. A new report
+            ' Every array is grown together on each row to row count + 1 elements (the last slot
+            ' stays unset, as the writers' For … To UBound - 1 expects). A new report
             ' field needs its own ReDim Preserve here as well as the reset above.
             For i = 0 To tmpDataSet.Tables(0).Rows.Count - 1
 
-                ReDim Preserve aD201(i)
-                ReDim Preserve aD202(i)
-                ReDim Preserve aD203(i)
-                ReDim Preserve aD204(i)
-                ReDim Preserve aD205(i)
-                ReDim Preserve aD206(i)
-                ReDim Preserve aD207(i)
-                ReDim Preserve aD208(i)
-                ReDim Preserve aD209_D_AVANS(i)
-                ReDim Preserve aD209_D_OZHID(i)
-                ReDim Preserve aD210(i)
-                ReDim Preserve aD211_KOR(i)
-                ReDim Preserve aD211_N_KOR(i)
-                ReDim Preserve aD212(i)
+                ReDim Preserve aD201(i + 1)
+                ReDim Preserve aD202(i + 1)
+                ReDim Preserve aD203(i + 1)
+                ReDim Preserve aD204(i + 1)
+                ReDim Preserve aD205(i + 1)
+                ReDim Preserve aD206(i + 1)
+                ReDim Preserve aD207(i + 1)
+                ReDim Preserve aD208(i + 1)
+                ReDim Preserve aD209_D_AVANS(i + 1)
+                ReDim Preserve aD209_D_OZHID(i + 1)
+                ReDim Preserve aD210(i + 1)
+                ReDim Preserve aD211_KOR(i + 1)
+                ReDim Preserve aD211_N_KOR(i + 1)
+                ReDim Preserve aD212(i + 1)
 
-                ReDim Preserve aD213(i)
-                ReDim Preserve aD214(i)
+                ReDim Preserve aD213(i + 1)
+                ReDim Preserve aD214(i + 1)
 
-                ReDim Preserve aD298(i)
-                ReDim Preserve aOplataREGNB(i)
-                ReDim Preserve aOplataDKOR(i)
-                ReDim Preserve aFIXPL(i)
+                ReDim Preserve aD298(i + 1)
+                ReDim Preserve aOplataREGNB(i + 1)
+                ReDim Preserve aOplataDKOR(i + 1)
+                ReDim Preserve aFIXPL(i + 1)
 
 
                 ' D201 is a 1-based running number, so row 0 gives "1" and row 4 gives "5".

@@ -40,8 +40,8 @@ Public Class Jobs13_BuildTests
         Return client
     End Function
 
-    ' 13.17 6406-У → ВБК (контракты), строка 13: the UK with a payment in the period chosen (8-14 October 2025) is
-    ' listed (VBK_LIST_TO_CB_S8A) and gets its VBK written under the 6406-У name, found valid in the protocol, logged as sent and packed with its comment file into the
+    ' 13.17 6406-У → ВБК (контракты), строка 13: the UK with payments in the period chosen (8-14 October 2025) is
+    ' listed (VBK_LIST_TO_CB_S8A) and gets its VBK, both payments in section II, written under the 6406-У name, found valid in the protocol, logged as sent and packed with its comment file into the
     ' day's archive in the chosen folder. (The credit agreements' item takes the same path.)
     <Fact>
     Public Sub VbkLine13_WritesTheSelectedUksVbkAndLogsIt()
@@ -49,6 +49,8 @@ Public Class Jobs13_BuildTests
         Dim client = ClientWithUk(nPs, psID)
         Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@PS_ID", psID, "@NPP", 1, "@D_REFER", New Date(2025, 10, 9),
                "@DIRECTION", "1", "@KODOP", "10100", "@VALP", "840", "@SUMP", 2500D, "@VALK", "840", "@SUMK", 2500D, "@KODS", "276", "@PRIZ_138", "2")
+        Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@PS_ID", psID, "@NPP", 2, "@D_REFER", New Date(2025, 10, 10),
+               "@DIRECTION", "1", "@KODOP", "10100", "@VALP", "840", "@SUMP", 1300D, "@VALK", "840", "@SUMK", 1300D, "@KODS", "276", "@PRIZ_138", "2")
         Dim folder = NewFolder(), protocols = NewFolder()
         Dim period As Object() = Nothing
         Dim main = MainWindow()
@@ -77,6 +79,7 @@ Public Class Jobs13_BuildTests
         Assert.Contains("file=""" & name & """", xml)
         Assert.Contains("<Pasport>" & nPs & "</Pasport>", xml)
         Assert.Contains("<D101>Partner GmbH</D101>", xml)
+        Assert.Matches("<Table6 [^>]*nRec=""2"">\s*<Rec RecID=""1""[\s\S]*<D202>09/10/2025</D202>[\s\S]*<D202>10/10/2025</D202>[\s\S]*</Table6>", xml)
         Assert.True(File.Exists(Path.Combine(copied, "re_VBK10000000_" & Format(Common.gBaseDate, "yyMMdd") & ".txt")))
         Dim protocol = File.ReadAllText(Path.Combine(protocols, "VBK" & Format(Common.gBaseDate, "yyyyMMdd") & ".txt"), Text.Encoding.Default)
         Assert.Contains(nPs & "   " & name & "  Соответствует", protocol)
@@ -135,7 +138,7 @@ Public Class Jobs13_BuildTests
     End Sub
 
     ' 13.19 4927-У (скрыт) → ВБК (контракты), пункт 14: for the last decade of March 2021 the UK with a payment on 21.03.2021
-    ' is listed (VBK_LIST_TO_CB_S8A) and gets its VBK under the 4927-У name, found valid in the protocol, logged as sent (report type 0) and packed into the
+    ' is listed (VBK_LIST_TO_CB_S8A) and gets its VBK (the payment in section II) under the 4927-У name, found valid in the protocol, logged as sent (report type 0) and packed into the
     ' day's archive in the chosen folder. (The credit agreements' item takes the same path.)
     <Fact>
     Public Sub VbkPoint14_WritesTheSelectedUksVbkAndLogsIt()
@@ -168,7 +171,8 @@ Public Class Jobs13_BuildTests
         Dim protocol = File.ReadAllText(Path.Combine(protocols, "VBK" & Format(Common.gBaseDate, "yyyyMMdd") & ".txt"), Text.Encoding.Default)
         Assert.Contains("3 декада март 2021 г.", protocol)
         Assert.Contains(nPs & "   " & name & "  Соответствует", protocol)
-        Assert.Contains(name, ArjListing(Path.Combine(folder, "VBK10000000_" & Format(Common.gBaseDate, "yyMMdd") & ".arj")))
+        Dim xml = File.ReadAllText(Path.Combine(ArjExtracted(Path.Combine(folder, "VBK10000000_" & Format(Common.gBaseDate, "yyMMdd") & ".arj")), name))
+        Assert.Matches("<Table6 [^>]*nRec=""1"">\s*<Rec RecID=""1""[\s\S]*<D202>21/03/2021</D202>", xml)
         Dim logged = Rows(db.ConnectionString(), "SEND_LOG_VBK_4212U_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CInt(r("PS_ID")) = psID)
         Assert.Equal({0, 0, 2021, 3, 3}, {CInt(logged("REPORT_TYPE")), CInt(logged("VBK_TYPE")), CInt(logged("YEAR")), CInt(logged("MONTH")), CInt(logged("DEKADE"))})
     End Sub
