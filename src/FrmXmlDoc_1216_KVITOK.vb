@@ -491,7 +491,8 @@ Public Class FrmXmlDoc_1216_KVITOK
             Dim row_Num As String = all.ToString.PadLeft(3).PadRight(4)
 
             ' The name is padded to 41 characters, which is the full length of a conclusion file
-            ' name, so the column stays aligned for the shorter ES names.
+            ' name, so the column stays aligned for the shorter ES names. The file itself is
+            ' named without the padding (TrimEnd below).
             Dim row_KVIT_FILENAME As String = gridKVIT.Item("KVIT_FILENAME", idx).Value.ToString.PadRight(41)
             ' Both status texts are nine characters wide to keep the column aligned.
             Dim row_KVIT_RESULT As String = If(added = True, " Принято ", "Отклонено")
@@ -534,11 +535,11 @@ Public Class FrmXmlDoc_1216_KVITOK
                         End If
                         ' The old copy in the target folder is deleted first, because File.Move
                         ' throws when the destination file already exists.
-                        IO.File.Delete(_file & "\" & row_KVIT_FILENAME)
-                        IO.File.Move(Me.tbFolderKVIT.Text & "\" & row_KVIT_FILENAME, _file & "\" & row_KVIT_FILENAME)
+                        IO.File.Delete(_file & "\" & row_KVIT_FILENAME.TrimEnd)
+                        IO.File.Move(Me.tbFolderKVIT.Text & "\" & row_KVIT_FILENAME.TrimEnd, _file & "\" & row_KVIT_FILENAME.TrimEnd)
                     Catch _Error As Exception
                         Message.Warning("Не удалось перенести заключение / ЭС" & _
-                                        Chr(13) + Chr(10) & row_KVIT_FILENAME & _
+                                        Chr(13) + Chr(10) & row_KVIT_FILENAME.TrimEnd & _
                                         Chr(13) + Chr(10) & "из каталога" & _
                                         Chr(13) + Chr(10) & Me.tbFolderKVIT.Text & _
                                         Chr(13) + Chr(10) & "в каталог" & _
@@ -551,10 +552,10 @@ Public Class FrmXmlDoc_1216_KVITOK
                 ' runs for a file.
                 If Me.rbDeleteKVIT.Checked Then
                     Try
-                        IO.File.Delete(Me.tbFolderKVIT.Text & "\" & row_KVIT_FILENAME)
+                        IO.File.Delete(Me.tbFolderKVIT.Text & "\" & row_KVIT_FILENAME.TrimEnd)
                     Catch _Error As Exception
                         Message.Warning("Ошибка при удалении файла заключения / ЭС" & _
-                                        Chr(13) + Chr(10) & row_KVIT_FILENAME & _
+                                        Chr(13) + Chr(10) & row_KVIT_FILENAME.TrimEnd & _
                                         Chr(13) + Chr(10) & "из каталога" & Me.tbFolderKVIT.Text & "." & _
                                         Chr(13) + Chr(10) & Chr(13) + Chr(10) & _Error.ToString, Me.Text)
 

@@ -299,7 +299,7 @@ Public Class Jobs16_AcceptUkTests
 
     ' 16.10 «Журнал регистрации архивных файлов» of the VBK requests: an archive built is shown as sent; the Bank of
     ' Russia's ES of its non-acceptance (ERRDIVBK) or a conclusion on its request (DIVBK), loaded in the journal's
-    ' «Загрузить», shows it as not accepted or processed.
+    ' «Загрузить», shows it as not accepted or processed; «Приём ЭС / заключений» moves both replies away.
     <Fact>
     Public Sub RequestArchiveJournal_ShowsEachArchiveSentUntilItsReceiptIsLoaded()
         Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "dfmvkj_" & Guid.NewGuid().ToString("N"))
@@ -354,6 +354,8 @@ Public Class Jobs16_AcceptUkTests
                         Assert.Equal(2, k.gridKVIT.RowCount)
                         k.gridKVIT.ChooseAllRows(True)
                         Run(k, "btnLoadReply_Click")
+                        ' Accepted, both replies are moved into the new folder (the ES's shorter name too).
+                        Assert.Equal({0, 2}, {IO.Directory.GetFiles(kvitDir, "*.xml").Length, IO.Directory.GetFiles(kvitDir, "*.xml", IO.SearchOption.AllDirectories).Length})
                     End Sub)
                 answers.Answer(Of FrmXmlDoc_1216_ARJ)(
                     Sub(f)
