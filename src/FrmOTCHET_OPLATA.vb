@@ -12,6 +12,8 @@ Class FrmOTCHET_OPLATA
     Public Sub New()
         MyBase.New()
         Me.Text = "Список платежей"
+        ' Print_OPLATA_OTCHET takes no sort, so the inherited «Сортировать» is not offered.
+        Me.BtnSort.Visible = False
     End Sub
 
 End Class

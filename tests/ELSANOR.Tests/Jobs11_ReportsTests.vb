@@ -387,7 +387,7 @@ Public Class Jobs11_ReportsTests
         Assert.Contains("ООО «ФТС»", cells) ' the client joined (NAMER)
     End Sub
 
-    ' 11.19 List of payments: the client's payments reach the report.
+    ' 11.19 List of payments: the client's payments reach the report; no sort is offered (11.20's list keeps it).
     <Fact>
     Public Sub ListOfPayments_ShowsThePayments()
         Dim client = SavedClient("ООО «Плательщик»")
@@ -395,8 +395,7 @@ Public Class Jobs11_ReportsTests
         Insert("OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@NPP", 1, "@DIRECTION", 1, "@KODOP", "11100", "@VALP", "840", "@SUMP", 50D,
                "@D_PLAT", #3/4/2024#, "@N_PLAT", "ПП-9911", "@D_REFER", #3/4/2024#, "@N_REFER", "REF-9911", "@PRIZ_138", "2")
         Dim form As New FrmOTCHET_OPLATA()
-        Dim text = Run(form, Sub()
-                             End Sub, "btnPrint_Click")
+        Dim text = Run(form, Sub() Assert.False(form.BtnSort.Visible), "btnPrint_Click") ' its report takes no sort
         Assert.Contains("REF-9911", text)
     End Sub
 
@@ -405,8 +404,7 @@ Public Class Jobs11_ReportsTests
     Public Sub ListOfPaymentsAdditional_ShowsTheReport()
         SavedClient("ООО «Плательщик 2»")
         Dim form As New FrmOTСHET_OPLATA_2()
-        Dim text = Run(form, Sub()
-                             End Sub, "btnPrint_Click")
+        Dim text = Run(form, Sub() Assert.True(form.BtnSort.Visible), "btnPrint_Click")
         Assert.Contains("OTCHET_OPLATA_2", text)
     End Sub
 
