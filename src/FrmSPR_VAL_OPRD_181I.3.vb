@@ -34,6 +34,7 @@ Partial Public Class FrmSPR_VAL_OPRD_181I
         tbD_SPR.Text = ""
         cmbDIRECTION.SelectedIndex = -1
         cmbKODOP.Text = ""
+        cmbKODOP.SelectedIndex = -1
         cmbVALP.Text = ""
         cmbVALP.SelectedIndex = -1
         tbSUMP.Text = ""

@@ -531,7 +531,7 @@ Public Class Jobs05_09EditorsTests
     End Sub
 
     <Fact>
-    Public Sub AddCurrencyOperationCertificate_SavesItsFirstOperation() ' 8.3
+    Public Sub AddCurrencyOperationCertificate_SavesItsFirstOperation() ' 8.3, and a next line with the same code
         Using jobs As New DocumentJobs(db)
             Dim frm = jobs.Open(Of FrmMDI_VO)(MDI.MDIForm.VO)
             Dim number As String = Nothing
@@ -553,12 +553,18 @@ Public Class Jobs05_09EditorsTests
                         d.tbD_DOG.Text = "10.01.2024"
                         d.cmbPR_PRED_DOC.SelectedIndex = 4
                         d.cmdAdd.PerformClick()
+                        ' The card stays open for the certificate's next line: the same code chosen again.
+                        EnterOperation(d, "16", "30")
+                        d.cmdAdd.PerformClick()
                     End Sub)
                 frm.Add("2")
-                Assert.True(answers.Texts.Count = 1, String.Join(" | ", answers.Texts))
+                Assert.True(answers.Texts.Count = 2, String.Join(" | ", answers.Texts))
                 Assert.Contains("Справка добавлена.", answers.Texts(0))
+                Assert.Contains("Валютная операция добавлена.", answers.Texts(1))
             End Using
-            Dim row = jobs.Rows("SPR_VAL_OPR_SELECT_VO", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single()
+            Dim rows = jobs.Rows("SPR_VAL_OPR_SELECT_VO", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).OrderBy(Function(r) CInt(r("VO_ID"))).ToList()
+            Assert.Equal({number, "10100", "30"}, {CStr(rows(1)("SPR_ID")), CStr(rows(1)("KODOP")), CDec(rows(1)("SUMP")).ToString()})
+            Dim row = rows.First()
             Assert.Equal(number, CStr(row("SPR_ID")))
             Assert.Equal("2", CStr(row("PRIZ_138")))
             Assert.Equal("10100", CStr(row("KODOP")))
