@@ -130,7 +130,7 @@ Public Class Jobs16_MoreTests
         Dim name = "ООО «Справки " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
         Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@NAMER_S", name,
                             "@INN", "7701000020", "@TYPE", "U")
-        Dim uk = NewUk(client, "26030001/1000/0000/1/1")
+        Dim uk = NewUk(client, "26030020/1000/0000/1/1")
         For Each spr In {7, 8}
             Insert(db.ConnectionString(), "SPR_VAL_OPR_INSERT", "@VO_ID", "@RESIDENT_ID", client, "@SPR_ID", spr, "@PS_ID", If(spr = 8, CObj(uk), DBNull.Value), "@PRIZ_138", "2", "@N_UVED", "1",
                    "@D_SPR", New Date(2026, 3, 5), "@D_PRED", New Date(2026, 3, 6), "@NPP", 1, "@DIRECTION", "1", "@KODOP", "10100", "@VALP", "840", "@SUMP", 10D)
