@@ -82,7 +82,8 @@ Public Class Jobs12_MoreTests
                         For Each attempt In {1, 2}
                             f.btnRefresh.PerformClick()
                             Dim until = Date.Now.AddSeconds(20)
-                            While Not f.btnRefresh.Enabled AndAlso Date.Now < until
+                            ' (Until the run has ended on the callback's side too: the form refuses to close while isUpdate.)
+                            While (Not f.btnRefresh.Enabled OrElse CBool(GetType(FrmVK_INFORMER).GetField("isUpdate", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f))) AndAlso Date.Now < until
                                 Application.DoEvents()
                             End While
                         Next
