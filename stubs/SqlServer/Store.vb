@@ -341,8 +341,6 @@ Public Class SqlStore
             End Select
 
             If current IsNot Nothing AndAlso verb <> "SELECT" AndAlso verb <> "SEL" Then Audit(tableName, verb, current, passed)
-            ' U4498_ARHOS_DETAILS_UPDATE: RETURN 10 when the archive has no message («Сведения об ЭС не найдены»).
-            If name = "U4498_ARHOS_DETAILS_UPDATE" AndAlso current Is Nothing Then res.Status = 10
             If name.StartsWith("P788_") AndAlso (name.EndsWith("_ARJ_SELECT") OrElse name.EndsWith("_ARJ_DETAILS_SELECT_BY_FILE_ID")) AndAlso selected IsNot Nothing Then ArchiveJournal788(name, res.Sets(0), selected)
             If name = "LOG_IN_OUT_SELECT" AndAlso res.Sets.Count > 0 Then CodeNames(res.Sets(0))
             If name = "XML_VBK_ZAPROS_DFMVK_SELECT" AndAlso selected IsNot Nothing Then VbkRequestArchiveStatus(res.Sets(0), selected, passed)
