@@ -154,6 +154,7 @@ Public Class SqlStore
             Dim details = F665Details(name, args)
             If details IsNot Nothing Then Return details
             If name = "OTCHET_OPLATA_2" Then Return PaymentsReport(args)
+            If CheckReports.Contains(name) Then Return CheckReport(name, args)
             If name = "CRP_LIST_CONFIRM_PLUS" OrElse name = "CRP_LIST_CONFIRM_MINUS" Then Return DocumentsBySide(name, args)
             If name = "CRP_VBK_CONFIRM_138" AndAlso args.Any(Function(x) x.Name.Equals("PR_N_RAZDEL_VBK", StringComparison.OrdinalIgnoreCase) AndAlso Not TypeOf x.Value Is DBNull) Then Return DocumentsOfSubsection(name, args)
             If name = "VK_INFORMER_UPDATE" OrElse name = "VK_INFORMER_GET_UPDATE_RESULTS" Then Return InformerAnalysis(name, args)
@@ -1823,6 +1824,94 @@ Public Class SqlStore
         Return res
     End Function
 
+    ''' <summary>The list and check reports of issue 35 (CheckReport).</summary>
+    Private Shared ReadOnly CheckReports As String() = {"OTCHET_OPLATA_ADVANCE", "PS_CHECK_F2_R62_G3_DATE", "SPR_CONFIRM_CHECK_SUMK_2", "OTCHET_VIOLATIONS", "STAT_OVK"}
+
+    ''' <summary>The list and check reports of issue 35, from the rows kept (ReportRows: the report's filters), each row with the
+    ''' columns of its procedures.tsv line as the selecting procedures answer them (stored, else joined).
+    ''' OTCHET_OPLATA_ADVANCE (11.21): the payments of the advance operation codes checked (@KODOP_&lt;code&gt;) with an advance
+    ''' date D_AVANS («Контрольная дата» @KONTR_SROK_S..@KONTR_SROK_PO) not yet covered by PD or refunds (SUMK_OSTATOK above 0);
+    ''' @FLAG_PS 1 those of a UK, 2 of none; @FLAG_BANK 2 those through a bank outside Russia (KODS_IN_BANK not 643), 1 the others.
+    ''' PS_CHECK_F2_R62_G3_DATE (11.26): the credit UK whose initial-debt date (section 6.2, F2_R62_G3_DATE) is later than D_PS.
+    ''' SPR_CONFIRM_CHECK_SUMK_2 (11.27): the UK (@STATE 1 on register, 2 taken off) whose PD dated (D_DOC) up to @D_CALC (all
+    ''' without one) sum (SUM_PD of their SUMK, in the contract's currency) above the contract's SUMK; SUM_PREV the excess.
+    ''' OTCHET_VIOLATIONS (11.31): the violations; @PR_USER_ADD 2 those recommended by the program (PR_USER_ADD 2 or so named),
+    ''' 1 the others (entered by hand); @PR_TO_REPORT 1 those put into a message (ARJ_ID), 2 the others.
+    ''' STAT_OVK (11.28): per user (UID, LOGIN, UID_NAME) and register (TABLE_NAME) the records the user entered (KOL: the event
+    ''' journal's additions) from @D_BEGIN to @D_END by the time of entry (@BY_DATE_ENTER 1) or by the record's own date (0:
+    ''' D_REFER, D_DOC, D_PS or D_KONTR).</summary>
+    Private Function CheckReport(name As String, args As List(Of SqlArg)) As CallResult
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#") AndAlso Not a.IsOutput).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim take = Function(k As String) As String
+                       Dim v As Object = Nothing
+                       If passed.TryGetValue(k, v) Then passed.Remove(k)
+                       Return If(v Is Nothing OrElse TypeOf v Is DBNull OrElse TdsType.ToText(v).Trim() = "" OrElse Normal(v) = "0", Nothing, Normal(v))
+                   End Function
+        Dim rows As IEnumerable(Of Dictionary(Of String, Object))
+        Select Case name
+            Case "OTCHET_OPLATA_ADVANCE"
+                Dim codes = passed.Keys.Where(Function(k) k.StartsWith("KODOP_", StringComparison.OrdinalIgnoreCase)).ToList().Select(Function(k) take(k)).ToList()
+                Dim ofUk = take("FLAG_PS"), abroad = take("FLAG_BANK")
+                For Each s In {"_S", "_PO"}
+                    If passed.ContainsKey("KONTR_SROK" & s) Then passed("D_AVANS" & s) = passed("KONTR_SROK" & s) : passed.Remove("KONTR_SROK" & s)
+                Next
+                rows = ReportRows(name, "OPLATA", passed).Where(Function(r) codes.Contains(Normal(Cell(r, "KODOP"))) AndAlso Not TypeOf Cell(r, "D_AVANS") Is DBNull AndAlso Remainder(r) > 0 AndAlso
+                    (ofUk Is Nothing OrElse (Normal(Cell(r, "PS_ID")) <> ChrW(0) AndAlso Normal(Cell(r, "PS_ID")) <> "0") = (ofUk = "1")) AndAlso
+                    (abroad Is Nothing OrElse (TdsType.ToText(Cell(r, "KODS_IN_BANK")).Trim() <> "" AndAlso Normal(Cell(r, "KODS_IN_BANK")) <> "643") = (abroad = "2")))
+            Case "PS_CHECK_F2_R62_G3_DATE"
+                rows = ReportRows(name, "PS", passed).Where(Function(r) IsCredit(KindOf(r)) AndAlso CompareValues(Cell(r, "F2_R62_G3_DATE"), Cell(r, "D_PS")).GetValueOrDefault() > 0)
+            Case "SPR_CONFIRM_CHECK_SUMK_2"
+                Dim till = take("D_CALC"), state = take("STATE"), pd As Table = Nothing
+                If Not tables.TryGetValue("SPR_CONFIRM", pd) Then pd = New Table()
+                rows = ReportRows(name, "PS", passed).Where(Function(r) state Is Nothing OrElse (TypeOf Cell(r, "D_CLOSE") Is DBNull) = (state = "1")).Select(
+                    Function(r)
+                        Dim x As New Dictionary(Of String, Object)(r, StringComparer.OrdinalIgnoreCase)
+                        x("SUM_PD") = pd.Rows.Where(Function(p) Normal(Cell(p, "PS_ID")) = Normal(Cell(r, "PS_ID")) AndAlso
+                                                        (till Is Nothing OrElse CompareValues(Cell(p, "D_DOC"), TdsType.ToDate(till)).GetValueOrDefault(1) <= 0)).Sum(Function(p) Amount(Cell(p, "SUMK")))
+                        x("SUM_PREV") = x("SUM_PD") - Amount(Value(r, "SUMK"))
+                        Return x
+                    End Function).Where(Function(x) Not TypeOf Value(x, "SUMK") Is DBNull AndAlso x("SUM_PREV") > 0)
+            Case "OTCHET_VIOLATIONS"
+                Dim recommended = take("PR_USER_ADD"), sent = take("PR_TO_REPORT")
+                rows = ReportRows(name, "VIOLATIONS", passed).Where(Function(r) (recommended Is Nothing OrElse (Normal(Cell(r, "PR_USER_ADD")) = "2" OrElse Normal(Cell(r, "PR_USER_ADD")).StartsWith("РЕКОМЕНДОВАНО")) = (recommended = "2")) AndAlso
+                                                                  (sent Is Nothing OrElse (TypeOf Cell(r, "ARJ_ID") Is DBNull) = (sent = "2")))
+            Case Else
+                Dim first = TdsType.ToDate(passed("D_BEGIN")).Date, last = TdsType.ToDate(passed("D_END")).Date, log As Table = Nothing
+                If Not tables.TryGetValue("EVENT_LOG", log) Then log = New Table()
+                ' A record's own date: that of its row (found by the ids the journal keeps) in its table.
+                Dim dated = Function(e As Dictionary(Of String, Object)) As Object
+                                Dim t As Table = Nothing
+                                If Normal(passed("BY_DATE_ENTER")) <> "0" Then Return Cell(e, "EVENT_TIME")
+                                Dim row = If(tables.TryGetValue(TdsType.ToText(Cell(e, "TABLE_NAME")), t), t.Rows.FirstOrDefault(Function(x) e.Keys.Where(Function(k) k.EndsWith("_ID") AndAlso x.ContainsKey(k)).All(Function(k) Normal(x(k)) = Normal(e(k)))), Nothing)
+                                Return If(row Is Nothing, Nothing, {"D_REFER", "D_DOC", "D_PS", "D_KONTR"}.Select(Function(c) Cell(row, c)).FirstOrDefault(Function(v) TypeOf v Is Date))
+                            End Function
+                rows = log.Rows.Where(Function(e) Normal(Cell(e, "EVENT_NAME")) = Normal("Добавление записи") AndAlso (TypeOf Cell(e, "BANK_ID") Is DBNull OrElse Normal(Cell(e, "BANK_ID")) = Normal(passed("BANK_ID"))) AndAlso
+                                                  TypeOf dated(e) Is Date AndAlso CDate(dated(e)).Date >= first AndAlso CDate(dated(e)).Date <= last).
+                    GroupBy(Function(e) Normal(Cell(e, "UID")) & "|" & Normal(Cell(e, "TABLE_NAME"))).
+                    Select(Function(g) New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {{"UID", Cell(g.First(), "UID")}, {"LOGIN", Cell(g.First(), "LOGIN")},
+                        {"UID_NAME", Cell(g.First(), "LOGIN_FULL")}, {"TABLE_NAME", Cell(g.First(), "TABLE_NAME")}, {"KOL", g.Count()}})
+        End Select
+        Dim res As New CallResult()
+        Dim rs As New ResultSet()
+        rs.Columns.AddRange(procs(name).Sets(0))
+        For Each r In rows
+            rs.Rows.Add(rs.Columns.Select(Function(c) Value(r, c)).ToArray())
+        Next
+        res.Sets.Add(rs)
+        Return res
+    End Function
+
+    ''' <summary>The rows of a table a report's filters ask for: those Filtered takes (the clients of the group @GROUP_ID, a pair
+    ''' @X_S/@X_PO the range of the row's X), an id that is no column of the rows (a violation's @DOG_ID) the row's joined one (its
+    ''' UK's), every other passed value as Matches takes it.</summary>
+    Private Function ReportRows(name As String, tableName As String, passed As Dictionary(Of String, Object)) As IEnumerable(Of Dictionary(Of String, Object))
+        Dim t As Table = Nothing
+        If Not tables.TryGetValue(tableName, t) Then t = New Table()
+        Dim narrow = Filtered(name, Function(r) True, passed)
+        Dim joined = passed.Where(Function(kv) kv.Key.EndsWith("_ID") AndAlso Not t.Columns.Contains(kv.Key, StringComparer.OrdinalIgnoreCase) AndAlso Normal(kv.Value) <> ChrW(0) AndAlso Normal(kv.Value) <> "0").ToList()
+        Return t.Rows.Where(Function(r) Matches(r, passed, t) AndAlso narrow(r) AndAlso joined.All(Function(kv) Normal(Value(r, kv.Key)) = Normal(kv.Value))).ToList()
+    End Function
+
     ''' <summary>*_LOG_USERS_SELECT (the journals of letters and notices made): the users who made the bank's records of the
     ''' journal (its table *_LOG, by UID), each once, by name (UID_NAME from USERS).</summary>
     ''' <summary>The registers whose «Журнал событий» (FrmLOG) reads LOG_<name>_SELECT, by that name: their tables.</summary>
@@ -2198,7 +2287,7 @@ Public Class SqlStore
     ''' name; PS_SELECT_FOR_PEREOF (16.2) leaves out the UK that already hold a change (UK_MOD) of @D_PS_MOD on the basis
     ''' @PRIZ_PEREOF (the change about to be made, no columns of the UK), or of any basis from @FILTR_D_BEG to @FILTR_D_END.</summary>
     Private Function Filtered(name As String, narrow As Func(Of Dictionary(Of String, Object), Boolean), passed As Dictionary(Of String, Object)) As Func(Of Dictionary(Of String, Object), Boolean)
-        If Not name.Contains("SELECT") Then Return narrow
+        If Not name.Contains("SELECT") AndAlso Not CheckReports.Contains(name) Then Return narrow
         Dim rules As New List(Of Func(Of Dictionary(Of String, Object), Boolean))
         Dim take = Function(k As String) As String
                        Dim v As Object = Nothing
@@ -2217,10 +2306,12 @@ Public Class SqlStore
                 Select(Function(m) Normal(Cell(m, "PS_ID"))))
             rules.Add(Function(r) Not done.Contains(Normal(Cell(r, "PS_ID"))))
         End If
-        ' RESIDENTS_SELECT @GROUP_ID (the main window's «Группа») the group's members (-1, the standard group: all),
-        ' RESIDENTS_GROUP_SELECT_BY_RESIDENT_ID (the client card's groups) the groups of @RESIDENT_ID: by RESIDENTS_GROUPS.
-        If name = "RESIDENTS_SELECT" OrElse name = "RESIDENTS_GROUP_SELECT_BY_RESIDENT_ID" Then
-            Dim by = If(name = "RESIDENTS_SELECT", "GROUP_ID", "RESIDENT_ID"), listed = If(name = "RESIDENTS_SELECT", "RESIDENT_ID", "GROUP_ID")
+        ' RESIDENTS_SELECT @GROUP_ID (the main window's «Группа») the group's members (-1, the standard group: all), so the
+        ' rows of the group's clients of a check report; RESIDENTS_GROUP_SELECT_BY_RESIDENT_ID (the client card's groups) the
+        ' groups of @RESIDENT_ID: by RESIDENTS_GROUPS.
+        If name = "RESIDENTS_SELECT" OrElse name = "RESIDENTS_GROUP_SELECT_BY_RESIDENT_ID" OrElse CheckReports.Contains(name) Then
+            Dim own = name = "RESIDENTS_GROUP_SELECT_BY_RESIDENT_ID"
+            Dim by = If(own, "RESIDENT_ID", "GROUP_ID"), listed = If(own, "GROUP_ID", "RESIDENT_ID")
             Dim v = take(by), members As Table = Nothing
             If v IsNot Nothing AndAlso v <> "0" AndAlso v <> "-1" Then
                 Dim kept = New HashSet(Of String)(If(tables.TryGetValue("RESIDENTS_GROUPS", members), members.Rows, New List(Of Dictionary(Of String, Object))).
@@ -2271,7 +2362,7 @@ Public Class SqlStore
                 rules.Add(Function(r) accepted.Contains(Normal(Cell(r, "PS_ID"))))
             End If
         End If
-        If name.StartsWith("OPLATA_SELECT") Then
+        If name.StartsWith("OPLATA_SELECT") OrElse CheckReports.Contains(name) Then
             For Each k In passed.Keys.Where(Function(x) x.EndsWith("_BEG") OrElse x.EndsWith("_END") OrElse x.EndsWith("_LIST") OrElse x.EndsWith("_S") OrElse x.EndsWith("_PO")).ToList()
                 Dim bound = passed(k), column = k.Substring(0, k.LastIndexOf("_"c))
                 passed.Remove(k)

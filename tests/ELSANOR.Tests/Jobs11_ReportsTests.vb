@@ -123,18 +123,29 @@ Public Class Jobs11_ReportsTests
         Assert.Contains("10702010/010120/0000001", text)
     End Sub
 
-    ' 11.28 Work statistics of the currency-control department: the period the user gave reaches the
-    ' procedure and the report is shown.
+    ' 11.28 Work statistics of the currency-control department: the user's payments entered are counted by the day of
+    ' entry (one entered now counts once more today) and by the payment's own date (January 2024).
     <Fact>
-    Public Sub WorkStatistics_ShowsTheReportForThePeriod()
-        Dim form As New FrmSTAT_OVK()
-        Dim text = Run(form, Sub()
-                      Field(Of TextBox)(form, "tbBEG").Text = "01.01.2024"
-                      Field(Of TextBox)(form, "tbEND").Text = "31.01.2024"
-                  End Sub, "btnPrint_Click")
+    Public Sub WorkStatistics_CountsThePaymentsTheUserEntered()
+        Dim report = Function(since As String, till As String, byDocument As Boolean)
+                         Dim form As New FrmSTAT_OVK()
+                         Dim text = Run(form, Sub()
+                                                  Field(Of TextBox)(form, "tbBEG").Text = since
+                                                  Field(Of TextBox)(form, "tbEND").Text = till
+                                                  Field(Of RadioButton)(form, If(byDocument, "rbtnD_DOC", "rbtnD_ENTER")).Checked = True
+                                              End Sub, "btnPrint_Click")
+                         ' The user's row of payments: UID | LOGIN | UID_NAME | TABLE_NAME | KOL.
+                         Return text.Split(ControlChars.Lf).Select(Function(l) l.Split("|"c).Select(Function(c) c.Trim()).ToArray()).
+                             Where(Function(c) c.Length = 5 AndAlso c(0) = CStr(BCCAS.Current.User.UID) AndAlso c(3) = "OPLATA").Select(Function(c) CInt(c(4))).DefaultIfEmpty(0).Single()
+                     End Function
+        Dim today = Format(Date.Today, "dd.MM.yyyy")
+        Dim before = report(today, today, False)
+        Insert("OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", SavedClient("ООО «Статистика»"), "@NPP", 1, "@DIRECTION", 1, "@KODOP", "10100", "@VALP", "840",
+               "@SUMP", 10D, "@D_PLAT", #1/15/2024#, "@D_REFER", #1/15/2024#, "@N_REFER", "OVK-2811", "@UID", BCCAS.Current.User.UID, "@PRIZ_138", "2")
+        Assert.Equal(before + 1, report(today, today, False))
+        Assert.True(report("01.01.2024", "31.01.2024", True) >= 1)
         Assert.Equal(#1/1/2024#, FrmSTAT_OVK.DBEG)
-        Assert.Equal(#1/31/2024#, FrmSTAT_OVK.DEND)
-        Assert.Contains("STAT_OVK", text)
+        Assert.Equal(0, FrmSTAT_OVK.BY_DATE_ENTER)
     End Sub
 
     ' 11.17 List of counterparties: the foreign partners of the checked clients reach the report.
@@ -201,14 +212,30 @@ Public Class Jobs11_ReportsTests
         Assert.Contains("OTCHET_PS", text)
     End Sub
 
-    ' 11.31 Violations of currency legislation.
+    ' 11.31 Violations of currency legislation: the client's violation of the month chosen is listed with its UK and norm,
+    ' that of another month is not.
     <Fact>
-    Public Sub Violations_ShowsTheReport()
-        SavedClient("ООО «Нарушитель»")
+    Public Sub Violations_ListsTheClientsViolationsOfTheMonth()
+        Dim client = SavedClient("ООО «Нарушитель»")
+        Dim uk = Insert("UK_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@NAMEB_OFORM", "АО «Банк»", "@D_PS", #2/2/2026#, "@N_PS", "26020311/1481/0000/1/1", "@NAMER", "ООО «Нарушитель»")
+        ' The norm as its card (Frm4498U_TYPES_VIOLATIONS) saves it, the violations as the UK card (ViolationAdd) saves them.
+        Dim norm = Saved("TYPES_VIOLATIONS_INSERT", "@N_ACCEPT_AKT", "181-И", "@D_ACCEPT_AKT", #8/16/2017#, "@N_PUNKT", "пункт 31.1", "@VIOLATION_TYPE", 0, "@RC", 0)("VIOLATION_TYPE")
+        For Each m In {"04", "03"}
+            Saved("VIOLATIONS_INSERT", "@UID", BCCAS.Current.User.UID, "@YEAR", "2026", "@MONTH", m, "@DECADE", 1, "@RESIDENT_ID", client, "@VIOLATION_ID_ORIGINAL", 0,
+                  "@VIOLATION_TYPE", norm, "@DATE_VIOLATION", New Date(2026, CInt(m), 6), "@DATE_DEF_VIOLATION", Date.Today, "@KOD_VAL", "840", "@SUM_VIOLATION", CDec(m & "11"),
+                  "@SPR_TYPE", "PS", "@PS_ID", uk, "@VIOLATION_ID", 0, "@VIOLATION_NPP", 0, "@RC", 0)
+        Next
         Dim form As New FrmOTCHET_VIOLATIONS()
         Dim text = Run(form, Sub()
+                                 Field(Of ComboBox)(form, "cmbYear").SelectedItem = "2026"
+                                 Field(Of ComboBox)(form, "cmbMonth").SelectedIndex = 4
+                                 Dim residents = Field(Of ComboBox)(form, "cmbResidents")
+                                 residents.SelectedIndex = residents.FindStringExact("ООО «Нарушитель»")
                              End Sub, "btnPrint_Click")
-        Assert.Contains("OTCHET_VIOLATIONS", text)
+        Assert.Contains("06.04.2026", text)
+        Assert.Contains("26020311/1481/0000/1/1", text)
+        Assert.Contains("пункт 31.1", text)
+        Assert.DoesNotContain("06.03.2026", text)
     End Sub
 
     ' A client the selection forms list on Load (the contract kinds they list are the seeded ones).
@@ -304,30 +331,59 @@ Public Class Jobs11_ReportsTests
         Assert.Contains("SPR_CONFIRM_SELECT_DOUBLE_GTD", text)
     End Sub
 
-    ' 11.27 UK whose PD sum exceeds the contract sum, to Excel: the rows are written to the workbook.
+    ' 11.27 UK whose PD sum exceeds the contract sum, to Excel: the UK whose PD up to the date sum 1200 on a contract of 1000
+    ' is written with that sum, the UK whose PD stay within it is not.
     <Fact>
-    Public Sub PDSumAboveContract_WritesTheWorkbook()
-        SeedClient("ООО «Превышение»")
+    Public Sub PDSumAboveContract_WritesTheUKAboveItsContractSum()
+        Dim client = SavedClient("ООО «Превышение»")
+        Dim contract = Saved("DOGOVOR_INSERT", "@RESIDENT_ID", client, "@VID_KONTR", "1", "@PARTNER_ID", Partner(client, "Seller AG"), "@N_KONTR", "SUMK-2711",
+                             "@D_KONTR", #1/12/2026#, "@KVALK", "840", "@SUMK", 1000D, "@D_END", #12/31/2027#, "@UID", BCCAS.Current.User.UID,
+                             "@DOG_ID_ORIGINAL", 0, "@DOG_ID", 0, "@DOG_NPP", 0, "@RC", 0)
+        For Each n In {"26020271/1481/0000/1/1", "26020272/1481/0000/1/1"}
+            Dim uk = Insert("UK_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@NAMEB_OFORM", "АО «Банк»", "@D_PS", #2/2/2026#, "@N_PS", n, "@NAMER", "ООО «Превышение»",
+                            "@DOG_ID", contract("DOG_ID"), "@DOG_NPP", contract("DOG_NPP"))
+            ' The PD as their card (FrmSPR_CONFIRMD) saves them: 700 + 500 on the first UK, 700 on the second.
+            For Each sum In If(n.StartsWith("26020271"), {700D, 500D}, {700D})
+                Saved("SPR_CONFIRM_INSERT", "@RESIDENT_ID", client, "@PS_ID", uk, "@SPR_ID", 1, "@NPP", 1, "@KODD", "01_3", "@DIRECTION", 1, "@D_PRED", #2/10/2026#,
+                      "@D_DOC", #2/9/2026#, "@SUMP", sum, "@VALP", "840", "@SUMK", sum, "@UID", BCCAS.Current.User.UID, "@RC", 0)
+            Next
+        Next
         Dim root = Path.GetTempPath()
         Dim before = Directory.GetFiles(root, "Превышение суммы.*", SearchOption.AllDirectories).ToList()
         Dim form As New FrmPS_CHECK_SUMK()
         Run(form, Sub()
+                      Dim residents = Field(Of ComboBox)(form, "cmbResidents")
+                      residents.SelectedIndex = residents.FindStringExact("ООО «Превышение»")
+                      Field(Of TextBox)(form, "txtDSOST").Text = "31.03.2026"
                   End Sub, "btnExcel_Click")
         Dim written = Directory.GetFiles(root, "Превышение суммы.*", SearchOption.AllDirectories).Except(before).Single()
         Using book As New ClosedXML.Excel.XLWorkbook(written)
-            Assert.True(book.Worksheet(1).RowsUsed().Count() >= 1)
+            Dim rows = book.Worksheet(1).RowsUsed().Select(Function(r) r.CellsUsed().Select(Function(c) c.GetString()).ToList()).ToList()
+            Assert.Single(rows.Where(Function(r) r.Contains("26020271/1481/0000/1/1") AndAlso r.Contains("1200") AndAlso r.Contains("200")))
+            Assert.DoesNotContain(rows, Function(r) r.Contains("26020272/1481/0000/1/1"))
         End Using
     End Sub
 
-    ' 11.26 Registered credit agreements with initial-debt date later than allowed.
+    ' 11.26 Registered credit agreements whose initial-debt date (section 6.2) is later than the UK's date: the client's
+    ' credit UK of such a date is listed; its credit UK of an earlier date and its contract UK of a later one are not.
     <Fact>
-    Public Sub InitialDebtDate_ShowsTheReport()
-        SeedClient("ООО «Кредит»")
+    Public Sub InitialDebtDate_ListsTheCreditUKWithALaterDate()
+        Dim client = SavedClient("ООО «Кредит»")
+        ' The UK as their cards (FrmUK_Credit, FrmUK_Contract) save them.
+        For Each uk In {Tuple.Create("26020261/1481/0000/5/1", #3/1/2026#), Tuple.Create("26020262/1481/0000/5/1", #1/1/2026#), Tuple.Create("26020263/1481/0000/1/1", #3/1/2026#)}
+            Insert("UK_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@NAMEB_OFORM", "АО «Банк»", "@D_PS", #2/2/2026#, "@N_PS", uk.Item1, "@NAMER", "ООО «Кредит»",
+                   "@F2_R62_G1", "840", "@F2_R62_G2", 5000D, "@F2_R62_G3_DATE", uk.Item2)
+        Next
         Dim menu As New ToolStripMenuItem("Список учтённых договоров") With {.Name = "mnuUK_CHECK_F2_R62_G3_DATE"}
         Dim form As New FrmOTCHET_RESIDENTS_SELECT(menu)
         Dim text = Run(form, Sub()
+                                 Dim residents = Field(Of ComboBox)(form, "cmbResidents")
+                                 residents.SelectedIndex = residents.FindStringExact("ООО «Кредит»")
                              End Sub, "btnPrint_Click")
-        Assert.Contains("PS_CHECK_F2_R62_G3_DATE", text)
+        Assert.Contains("26020261/1481/0000/5/1", text)
+        Assert.Contains("01.03.2026", text)
+        Assert.DoesNotContain("26020262/1481/0000/5/1", text)
+        Assert.DoesNotContain("26020263/1481/0000/1/1", text)
     End Sub
 
     ' 11.13 Details of 0409402: the drill-down for the chosen bank and month reaches the viewer.
@@ -430,18 +486,35 @@ Public Class Jobs11_ReportsTests
         Assert.Contains("DOGOVOR_LIST_ZADOL", text)
     End Sub
 
-    ' 11.21 List of advance payments: the advance operation codes the user checks reach the report.
+    ' 11.21 List of advance payments: the client's import payment of an advance code with an advance date not covered by PD
+    ' is listed; one covered by a PD and one without an advance date are not.
     <Fact>
-    Public Sub AdvancePayments_ShowsTheReport()
-        SeedClient("ООО «Аванс»")
+    Public Sub AdvancePayments_ListsTheUncoveredAdvances()
+        Dim client = SavedClient("ООО «Аванс»")
+        ' The payments as their card (FrmOplataD) saves them.
+        Dim payment = Function(refer As String, avans As Object) Insert("OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@NPP", 1, "@DIRECTION", 2, "@KODOP", "11100",
+                          "@VALP", "840", "@SUMP", 300D, "@VALK", "840", "@SUMK", 300D, "@KODS", "276", "@D_PLAT", #3/2/2026#, "@D_REFER", #3/2/2026#, "@N_REFER", refer,
+                          "@D_AVANS", avans, "@UID", BCCAS.Current.User.UID, "@PRIZ_138", "2")
+        payment("AV-2103-1", #6/30/2026#)
+        payment("AV-2103-2", DBNull.Value)
+        Dim covered = payment("AV-2103-3", #6/30/2026#)
+        ' The third is covered by a PD (its card, FrmSPR_CONFIRMD) as the distribution (FrmRaspOplataSPR_CONFIRM) sends it.
+        Dim pd = Saved("SPR_CONFIRM_INSERT", "@RESIDENT_ID", client, "@SPR_ID", 1, "@NPP", 1, "@KODD", "01_3", "@DIRECTION", 2, "@D_DOC", #3/20/2026#,
+                       "@SUMP", 300D, "@VALP", "840", "@SUMK", 300D, "@UID", BCCAS.Current.User.UID, "@RC", 0)("PD_ID")
+        Saved("OPLATA_SPR_CONFIRM_RASPRED", "@RESIDENT_ID", client, "@OPL_ID", covered, "@PD_ID", pd, "@SUMK", 300D, "@UID", BCCAS.Current.User.UID, "@RC", 0)
         Dim form As New FrmOTCHET_OPLATA_ADVANCE()
         Dim text = Run(form, Sub()
+                                 Dim residents = Field(Of ComboBox)(form, "cmbResidents")
+                                 residents.SelectedIndex = residents.FindStringExact("ООО «Аванс»")
                                  Dim codes = Field(Of CheckedListBox)(form, "ChkLstBoxKODOP")
                                  For i = 0 To codes.Items.Count - 1
                                      codes.SetItemChecked(i, True)
                                  Next
                              End Sub, "btnPrint_Click")
-        Assert.Contains("OTCHET_OPLATA_ADVANCE", text)
+        Assert.Contains("AV-2103-1", text)
+        Assert.Contains("30.06.2026", text)
+        Assert.DoesNotContain("AV-2103-2", text)
+        Assert.DoesNotContain("AV-2103-3", text)
     End Sub
 
 End Class
