@@ -115,6 +115,7 @@ Public Class SqlStore
             If name = "GTD_INSERT" Then Return GtdInsert(args)
             If name = "U172_INFO_CHECK_COMPLIANCE" Then Return GasPaymentCheck(args)
             If name = "PS_LIST_SALDO" Then Return SaldoList(args)
+            If name = "PS_LIST_ZADOL" OrElse name.StartsWith("DOGOVOR_LIST_") OrElse name.StartsWith("PS_RPT_PS_") Then Return ReportedRows(name, args)
             If name.EndsWith("_CLEAR") Then Return Cleared(name.Substring(0, name.Length - "_CLEAR".Length), args)
             If name = "RESIDENTS_GROUP_DELETE" Then Cleared("RESIDENTS_GROUPS", args)
             If name = "RESIDENTS_DELETE" AndAlso ClientInUse(args) IsNot Nothing Then Return ClientInUse(args)
@@ -1800,8 +1801,8 @@ Public Class SqlStore
     End Sub
 
     ''' <summary>PS_LIST_SALDO: the bank's UK of the clients the user marked for the saldo report (TUNER_REPORTS, report
-    ''' PS_SALDO, as its form saves them), of the currency @KVALK when given (NULL: all currencies), with the client's name; the settlement sums
-    ''' (SUM_*) are the database's own figures and stay NULL.</summary>
+    ''' PS_SALDO, as its form saves them), of the currency @KVALK when given (NULL: all currencies), with the client's name and
+    ''' its Settlement sums at @D_CALC.</summary>
     Private Function SaldoList(args As List(Of SqlArg)) As CallResult
         Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
         Dim uk As Table = Nothing, marks As Table = Nothing, clients As Table = Nothing
@@ -1817,8 +1818,87 @@ Public Class SqlStore
         For Each r In uk.Rows.Where(Function(x) (TypeOf Cell(x, "BANK_ID") Is DBNull OrElse Normal(Cell(x, "BANK_ID")) = bank) AndAlso marked.Contains(Normal(Cell(x, "RESIDENT_ID"))) AndAlso
                                         (Not passed.ContainsKey("KVALK") OrElse TypeOf passed("KVALK") Is DBNull OrElse Normal(Value(x, "KVALK")) = Normal(passed("KVALK"))))
             Dim client = If(clients Is Nothing, Nothing, clients.Rows.FirstOrDefault(Function(c) Normal(Cell(c, "RESIDENT_ID")) = Normal(Cell(r, "RESIDENT_ID"))))
-            rs.Rows.Add(rs.Columns.Select(Function(c) If(c.StartsWith("SUM_"), DBNull.Value, If(c = "NAMER" AndAlso client IsNot Nothing, Cell(client, c), Value(r, c)))).ToArray())
+            Dim sums = Settlement(r, "PS_ID", If(passed.ContainsKey("D_CALC"), passed("D_CALC"), DBNull.Value), False)
+            rs.Rows.Add(rs.Columns.Select(Function(c) If(sums.ContainsKey(c), sums(c), If(c = "NAMER" AndAlso client IsNot Nothing, Cell(client, c), Value(r, c)))).ToArray())
         Next
+        res.Sets.Add(rs)
+        Return res
+    End Function
+
+    ''' <summary>The settlement sums of a UK (its payments, PD and currency changes by key PS_ID) or of a contract (DOG_ID,
+    ''' its UK's included) up to @D_CALC (payments by D_REFER, PD by D_DOC, changes by D_IZM; NULL: all), in the contract's
+    ''' currency (SUMK): SUM_OPL_G3 credited (directions 1, 7, 8), SUM_OPL_G4 debited (2, 9, 0); the PD not kept out of the
+    ''' saldo (PR_NOT_SALDO) by the sign PRIZ_POST the PD card names: SUM_PD_G5 2 (the non-resident's obligations grow), G6 4
+    ''' (the resident's grow), G7 3 (the non-resident's shrink), G8 1 (the resident's shrink); SUM_SALDO = (G3 + G6 + G7) -
+    ''' (G4 + G5 + G8), as the saldo's workbook footnotes it. The debt folds the PD in two, G5 the resident's performance
+    ''' (1, 2), G6 the non-resident's (3, 4); SUM_R7_3 (_DATE) the initial debt the credit UK card keeps (F2_R62_G2,
+    ''' F2_R62_G3_DATE), SUM_IZM_VALK_PLUS/_MINUS the debt accrued in the new currency / written off in the old (FrmZADOLD:
+    ''' PS_IZMEN_ZADOL, KOD 00151 / 00152); SUM_ZADOL = initial + the saldo + plus - minus.</summary>
+    Private Function Settlement(r As Dictionary(Of String, Object), key As String, calc As Object, debt As Boolean) As Dictionary(Of String, Object)
+        Dim kept = Function(t As String, dated As String) If(tables.ContainsKey(t), tables(t).Rows, New List(Of Dictionary(Of String, Object))).Where(
+            Function(x) Normal(Value(x, key)) = Normal(Cell(r, key)) AndAlso (TypeOf calc Is DBNull OrElse TypeOf Cell(x, dated) Is DBNull OrElse TdsType.ToDate(Cell(x, dated)).Date <= TdsType.ToDate(calc).Date)).ToList()
+        Dim sum = Function(rows As List(Of Dictionary(Of String, Object)), column As String, codes As String()) rows.Where(Function(x) codes.Contains(Normal(Cell(x, column)))).Sum(Function(x) Amount(Cell(x, "SUMK")))
+        Dim paid = kept("OPLATA", "D_REFER"), pd = kept("SPR_CONFIRM", "D_DOC").Where(Function(x) TypeOf Cell(x, "PR_NOT_SALDO") Is DBNull).ToList(), changed = kept("PS_IZMEN_ZADOL", "D_IZM")
+        Dim g3 = sum(paid, "DIRECTION", {"1", "7", "8"}), g4 = sum(paid, "DIRECTION", {"2", "9", "0"}), p = {"1", "2", "3", "4"}.Select(Function(k) sum(pd, "PRIZ_POST", {k})).ToArray()
+        Dim s As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {{"SUM_OPL_G3", g3}, {"SUM_OPL_G4", g4}, {"SUM_SALDO", g3 + p(3) + p(2) - g4 - p(1) - p(0)}}
+        If Not debt Then
+            s("SUM_PD_G5") = p(1) : s("SUM_PD_G6") = p(3) : s("SUM_PD_G7") = p(2) : s("SUM_PD_G8") = p(0)
+            Return s
+        End If
+        Dim plus = sum(changed, "KOD", {"151"}), minus = sum(changed, "KOD", {"152"})
+        s("SUM_PD_G5") = p(0) + p(1) : s("SUM_PD_G6") = p(2) + p(3) : s("SUM_IZM_VALK_PLUS") = plus : s("SUM_IZM_VALK_MINUS") = minus
+        s("SUM_R7_3") = Cell(r, "F2_R62_G2") : s("SUM_R7_3_DATE") = Cell(r, "F2_R62_G3_DATE")
+        s("SUM_ZADOL") = Amount(Cell(r, "F2_R62_G2")) + g3 + p(3) + p(2) - g4 - p(1) - p(0) + plus - minus
+        Return s
+    End Function
+
+    ''' <summary>The UK and contract reports drawn from the rows kept. PS_LIST_ZADOL (11.34): the UK of credit agreements,
+    ''' @PR_CLOSE 1 on register (no D_CLOSE), 2 taken off, @FLAG_PEREOF 1 those whose currency changed (PS_IZMEN_ZADOL);
+    ''' DOGOVOR_LIST_SALDO (11.33) / _ZADOL (11.35): the last version of each contract / credit agreement (@NO_PS '*': with no
+    ''' UK on it), @SALDO_VALUE / @ZADOL_VALUE 1 zero, 2 not zero, 3 positive, 4 negative; each with its Settlement sums at
+    ''' @D_CALC. PS_RPT_PS_OPEN / _TO_CLOSE (11.38): the UK on register at @D_CALC (D_PS by it, no D_CLOSE before it; NULL:
+    ''' today), _TO_CLOSE those whose contract ended (D_END) before it; DAYS_COUNT the days since that end; PS_RPT_PS_WORK the
+    ''' UK with payments (D_REFER) or PD (D_DOC) from @D_CALC_BEG to @D_CALC_END, OPER_COUNT their number. All of the bank
+    ''' (NULL: every bank), the client @RESIDENT_ID or group @GROUP_ID (-1: all), @PS_ID, @DOG_ID, @KVALK, the kind @VID_KONTR (0, NULL:
+    ''' all) and the ranges X_BEG..X_END of the row's column X.</summary>
+    Private Function ReportedRows(name As String, args As List(Of SqlArg)) As CallResult
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim arg = Function(k As String) If(passed.ContainsKey(k) AndAlso TdsType.ToText(passed(k)).Trim() <> "" AndAlso Normal(passed(k)) <> "0", passed(k), Nothing)
+        Dim rowsOf = Function(t As String) If(tables.ContainsKey(t), tables(t).Rows, New List(Of Dictionary(Of String, Object)))
+        Dim day = Function(v As Object) TdsType.ToDate(v).Date
+        Dim contracts = name.StartsWith("DOGOVOR"), calc = If(arg("D_CALC"), CObj(Today))
+        Dim members = rowsOf("RESIDENTS_GROUPS").Where(Function(m) Normal(Cell(m, "GROUP_ID")) = Normal(arg("GROUP_ID"))).Select(Function(m) Normal(Cell(m, "RESIDENT_ID"))).ToList()
+        Dim rows = rowsOf(If(contracts, "DOGOVOR", "PS")).Where(Function(x) (Not contracts OrElse Normal(Value(x, "PR_LAST")) = "1") AndAlso
+            (arg("BANK_ID") Is Nothing OrElse TypeOf Cell(x, "BANK_ID") Is DBNull OrElse Normal(Cell(x, "BANK_ID")) = Normal(arg("BANK_ID"))) AndAlso
+            {"RESIDENT_ID", "PS_ID", "DOG_ID", "KVALK"}.All(Function(k) arg(k) Is Nothing OrElse Normal(Value(x, k)) = Normal(arg(k))) AndAlso
+            (arg("GROUP_ID") Is Nothing OrElse Normal(arg("GROUP_ID")) = "-1" OrElse members.Contains(Normal(Cell(x, "RESIDENT_ID")))) AndAlso (arg("VID_KONTR") Is Nothing OrElse KindOf(x) = TdsType.ToText(arg("VID_KONTR")).Trim()) AndAlso
+            (name.StartsWith("PS_RPT") OrElse IsCredit(KindOf(x)) = name.EndsWith("ZADOL")) AndAlso
+            passed.Keys.Where(Function(k) (k.EndsWith("_BEG") OrElse k.EndsWith("_END")) AndAlso Not k.StartsWith("D_CALC") AndAlso arg(k) IsNot Nothing).All(
+                Function(k) Not TypeOf Value(x, k.Substring(0, k.Length - 4)) Is DBNull AndAlso If(k.EndsWith("_BEG"), 1, -1) * day(Value(x, k.Substring(0, k.Length - 4))).CompareTo(day(arg(k))) >= 0)).ToList()
+        Dim ended = Function(x As Dictionary(Of String, Object)) Not TypeOf Value(x, "D_END") Is DBNull AndAlso day(Value(x, "D_END")) < day(calc)
+        Dim open = Function(x As Dictionary(Of String, Object)) (TypeOf Cell(x, "D_PS") Is DBNull OrElse day(Cell(x, "D_PS")) <= day(calc)) AndAlso
+                       (TypeOf Cell(x, "D_CLOSE") Is DBNull OrElse day(Cell(x, "D_CLOSE")) > day(calc)) AndAlso (name <> "PS_RPT_PS_TO_CLOSE" OrElse ended(x))
+        Dim worked = Function(o As Dictionary(Of String, Object))
+                         Dim d = If(TypeOf Cell(o, "D_REFER") Is DBNull, Cell(o, "D_DOC"), Cell(o, "D_REFER"))
+                         Return Not TypeOf d Is DBNull AndAlso {"D_CALC_BEG", "D_CALC_END"}.All(Function(k) arg(k) Is Nothing OrElse If(k.EndsWith("_BEG"), 1, -1) * day(d).CompareTo(day(arg(k))) >= 0)
+                     End Function
+        If name = "PS_RPT_PS_OPEN" OrElse name = "PS_RPT_PS_TO_CLOSE" Then rows = rows.Where(open).ToList()
+        If name = "PS_LIST_ZADOL" AndAlso arg("PR_CLOSE") IsNot Nothing Then rows = rows.Where(Function(x) TypeOf Cell(x, "D_CLOSE") Is DBNull = (Normal(arg("PR_CLOSE")) = "1")).ToList()
+        If name = "PS_LIST_ZADOL" AndAlso arg("FLAG_PEREOF") IsNot Nothing Then rows = rows.Where(Function(x) rowsOf("PS_IZMEN_ZADOL").Any(Function(z) Normal(Cell(z, "PS_ID")) = Normal(Cell(x, "PS_ID")))).ToList()
+        If contracts AndAlso arg("NO_PS") IsNot Nothing Then rows = rows.Where(Function(x) Not rowsOf("PS").Any(Function(u) Normal(Cell(u, "DOG_ID")) = Normal(Cell(x, "DOG_ID")))).ToList()
+        Dim wanted = Normal(If(arg("SALDO_VALUE"), arg("ZADOL_VALUE")))
+        Dim rs As New ResultSet()
+        rs.Columns.AddRange(procs(name).Sets(0))
+        For Each x In rows
+            Dim extra = If(Not name.StartsWith("PS_RPT"), Settlement(x, If(contracts, "DOG_ID", "PS_ID"), calc, name.EndsWith("ZADOL")), New Dictionary(Of String, Object) From {
+                {"DAYS_COUNT", If(ended(x), CObj(CInt((day(calc) - day(Value(x, "D_END"))).TotalDays)), DBNull.Value)},
+                {"OPER_COUNT", rowsOf("OPLATA").Concat(rowsOf("SPR_CONFIRM")).Count(Function(o) Normal(Cell(o, "PS_ID")) = Normal(Cell(x, "PS_ID")) AndAlso worked(o))}})
+            If name = "PS_RPT_PS_WORK" AndAlso CInt(extra("OPER_COUNT")) = 0 Then Continue For
+            Dim sign = If(contracts, Math.Sign(CDec(extra(If(name.EndsWith("ZADOL"), "SUM_ZADOL", "SUM_SALDO")))), 0)
+            If (wanted = "1" AndAlso sign <> 0) OrElse (wanted = "2" AndAlso sign = 0) OrElse (wanted = "3" AndAlso sign <= 0) OrElse (wanted = "4" AndAlso sign >= 0) Then Continue For
+            rs.Rows.Add(rs.Columns.Select(Function(c) If(extra.ContainsKey(c), extra(c), Value(x, c))).ToArray())
+        Next
+        Dim res As New CallResult()
         res.Sets.Add(rs)
         Return res
     End Function
