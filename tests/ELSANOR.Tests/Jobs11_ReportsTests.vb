@@ -153,25 +153,39 @@ Public Class Jobs11_ReportsTests
         Assert.Contains("Foreign Supplier GmbH", text)
     End Sub
 
-    ' 11.38 Additional: list of UK to Excel (opened UK): the workbook is built and shown, which the
-    ' Office stand-in writes to a new workbook file in the temp folder.
+    ' 11.38 Additional: list of UK to Excel, its three lists for the client's UK typed in with a payment: on register at the
+    ' date and to be taken off (its contract ended 31.12.2025: days since), working in March 2024 (one payment). The Office
+    ' stand-in writes each workbook to a new file in the temp folder.
     <Fact>
     Public Sub ListOfUKToExcel_WritesTheWorkbook()
-        SavedClient("ООО «Контрагент»")
-        Dim before = Directory.GetFiles(Path.GetTempPath(), "Книга*.xlsx").ToList()
-        Dim form As New FrmOTCHET_PS_EXCEL()
-        Run(form, Sub()
-                      Field(Of RadioButton)(form, "rbPS_Open").Checked = True
-                  End Sub, "btnOpenInExcel_Click")
-        ' Other tests may show workbooks meanwhile: the one of this report carries its footnote.
-        Dim written = Directory.GetFiles(Path.GetTempPath(), "Книга*.xlsx").Except(before).Where(
-            Function(f)
+        Dim client As Integer, nPS As String
+        Using jobs As New DocumentJobs(db)
+            client = jobs.ResidentID
+            Dim ps = jobs.RegisterUK()
+            nPS = CStr(jobs.Rows("UK_SELECT", "@PS_ID", ps).Rows(0)("N_PS")).Trim()
+            jobs.AddPayment("100", nPS:=nPS)
+        End Using
+        Dim days = CStr(CInt((Common.gBaseDate.Date - #12/31/2025#).TotalDays))
+        Dim listed As New List(Of String)
+        For Each list In {"rbPS_Open", "rbPS_Work", "rbPS_To_Close"}
+            Dim before = Directory.GetFiles(Path.GetTempPath(), "Книга*.xlsx").ToList()
+            Dim form As New FrmOTCHET_PS_EXCEL()
+            Run(form, Sub()
+                          Field(Of RadioButton)(form, list).Checked = True
+                          ChooseClient(form, client)
+                          If list = "rbPS_Work" Then Field(Of TextBox)(form, "txtD_CALC").Text = "01.03.2024" : Field(Of TextBox)(form, "txtD_CALC_END").Text = "31.03.2024"
+                      End Sub, "btnOpenInExcel_Click")
+            ' Other tests may show workbooks meanwhile: the one of this list names the UK.
+            For Each f In Directory.GetFiles(Path.GetTempPath(), "Книга*.xlsx").Except(before)
                 Using book As New ClosedXML.Excel.XLWorkbook(f)
-                    Return book.Worksheet(1).CellsUsed().Any(Function(c) c.GetString().StartsWith("*Заполняется в случае"))
+                    Dim row = book.Worksheet(1).RowsUsed().FirstOrDefault(Function(r) r.Cell(2).GetString() = nPS)
+                    If row IsNot Nothing Then listed.Add(String.Join("|", row.Cells(1, 7).Select(Function(c) c.GetString())).TrimEnd("|"c)) : File.Delete(f)
                 End Using
-            End Function).ToList()
-        Assert.Single(written)
-        File.Delete(written(0))
+            Next
+        Next
+        ' Number, UK, client and the last column: days since the end, operations of the period, days since the end.
+        Dim head = "1|" & nPS & "|ООО «Документы»|"
+        Assert.Equal({head & days, head & "1", head & days}, listed.Select(Function(l) String.Join("|", l.Split("|"c).Take(3)) & "|" & l.Split("|"c).Last()).ToArray())
     End Sub
 
     ' 11.23 List of confirming documents (Crystal): the PD of the bank reach the report.
@@ -274,14 +288,23 @@ Public Class Jobs11_ReportsTests
         Assert.Contains(nPS, text)
     End Sub
 
-    ' 11.34 Principal debt by registered credit agreements.
+    ' 11.34 Principal debt by registered credit agreements: the client's credit UK typed in with the loan credited and a
+    ' repayment debited is listed with the debt at the date.
     <Fact>
     Public Sub DebtByUK_ShowsTheReport()
-        SeedClient("ООО «Заёмщик»")
+        Dim client As Integer, nPS As String
+        Using jobs As New DocumentJobs(db)
+            client = jobs.ResidentID
+            Dim ps = jobs.RegisterUK(credit:=True)
+            nPS = CStr(jobs.Rows("UK_SELECT", "@PS_ID", ps).Rows(0)("N_PS")).Trim()
+            jobs.AddPayment("600", "1", nPS:=nPS)
+            jobs.AddPayment("250", "2", nPS:=nPS)
+        End Using
         Dim form As New FrmPS_ZADOL()
-        Dim text = Run(form, Sub()
-                             End Sub, "btnPrint_Click")
-        Assert.Contains("PS_LIST_ZADOL", text)
+        Run(form, Sub() ChooseClient(form, client), "btnPrint_Click")
+        Dim row = Reported("PS_LIST_ZADOL").Single()
+        Assert.Equal(nPS, CStr(row("N_PS")).Trim())
+        Assert.Equal({600D, 250D, 350D}, {"SUM_OPL_G3", "SUM_OPL_G4", "SUM_ZADOL"}.Select(Function(c) CDec(row(c))).ToArray())
     End Sub
 
     ' 11.22 List of SPD.
@@ -408,27 +431,55 @@ Public Class Jobs11_ReportsTests
         Assert.Contains("OTCHET_OPLATA_2", text)
     End Sub
 
-    ' 11.33 Settlement saldo by contracts, for all the client's contracts.
+    ' 11.33 and 11.35 Settlement saldo by contracts, principal debt by credit agreements: a contract and a credit agreement
+    ' typed in for the client, with payments and a PD as their cards send them; the saldo lists the contract (credited 700,
+    ' debited 50, goods shipped on deferred payment 1000: -350), the debt, asked positive, the agreement (400 - 150).
     <Fact>
-    Public Sub SaldoByContracts_ShowsTheReport()
-        SeedClient("ООО «Договор»")
-        Dim form As New FrmDOGOVOR_SALDO()
-        Dim text = Run(form, Sub()
-                                 Field(Of CheckBox)(form, "chkAllDogovor").Checked = True
-                             End Sub, "btnPrint_Click")
-        Assert.Contains("DOGOVOR_LIST_SALDO", text)
+    Public Sub SaldoAndDebtByContracts_ListTheContractsTypedIn()
+        Dim client As Integer, tag = Guid.NewGuid().ToString("N").Substring(0, 6)
+        Using jobs As New DocumentJobs(db)
+            client = jobs.ResidentID
+            Dim contract = jobs.AddContract("С-" & tag), credit = jobs.AddContract("З-" & tag, credit:=True)
+            For Each p In {Tuple.Create(contract, "1", 700D), Tuple.Create(contract, "2", 50D), Tuple.Create(credit, "1", 400D), Tuple.Create(credit, "2", 150D)}
+                Insert("OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@D_REFER", #3/4/2024#, "@DIRECTION", p.Item2, "@DOG_ID", p.Item1, "@DOG_NPP", 1,
+                       "@KODOP", "10100", "@VALP", "840", "@SUMP", p.Item3, "@VALK", "840", "@SUMK", p.Item3, "@PRIZ_138", "1", "@UID", BCCAS.Current.User.UID)
+            Next
+            Saved("SPR_CONFIRM_INSERT", "@RESIDENT_ID", client, "@PS_ID", DBNull.Value, "@KODD", "01", "@DIRECTION", "2", "@D_PRED", #4/2/2024#, "@D_DOC", #4/1/2024#,
+                  "@SUMP", 1000D, "@VALP", "840", "@VALK", "840", "@SUMK", 1000D, "@DOG_ID", contract, "@DOG_NPP", 1, "@PRIZ_138", "1", "@PRIZ_POST", "2",
+                  "@UID", BCCAS.Current.User.UID, "@PD_ID", 0, "@RC", 0)
+        End Using
+        Dim saldo As New FrmDOGOVOR_SALDO()
+        Run(saldo, Sub()
+                       ChooseClient(saldo, client)
+                       Field(Of CheckBox)(saldo, "chkAllDogovor").Checked = True
+                   End Sub, "btnPrint_Click")
+        Dim row = Reported("DOGOVOR_LIST_SALDO").Single()
+        Assert.Equal("С-" & tag, CStr(row("N_KONTR")))
+        Assert.Equal({700D, 50D, 1000D, 0D, 0D, 0D, -350D}, {"SUM_OPL_G3", "SUM_OPL_G4", "SUM_PD_G5", "SUM_PD_G6", "SUM_PD_G7", "SUM_PD_G8", "SUM_SALDO"}.Select(Function(c) CDec(row(c))).ToArray())
+        Dim debt As New FrmDOGOVOR_ZADOL()
+        Run(debt, Sub()
+                      ChooseClient(debt, client)
+                      Field(Of CheckBox)(debt, "chkAllDogovor").Checked = True
+                      Field(Of RadioButton)(debt, "RadiobtnPol").Checked = True
+                  End Sub, "btnPrint_Click")
+        row = Reported("DOGOVOR_LIST_ZADOL").Single()
+        Assert.Equal("З-" & tag, CStr(row("N_KONTR")))
+        Assert.Equal({400D, 150D, 250D}, {"SUM_OPL_G3", "SUM_OPL_G4", "SUM_ZADOL"}.Select(Function(c) CDec(row(c))).ToArray())
     End Sub
 
-    ' 11.35 Principal debt by credit agreements, for all the client's agreements.
-    <Fact>
-    Public Sub DebtByContracts_ShowsTheReport()
-        SeedClient("ООО «Заём»")
-        Dim form As New FrmDOGOVOR_ZADOL()
-        Dim text = Run(form, Sub()
-                                 Field(Of CheckBox)(form, "chkAllDogovor").Checked = True
-                             End Sub, "btnPrint_Click")
-        Assert.Contains("DOGOVOR_LIST_ZADOL", text)
+    ' The client chosen in a report form's client list (its rows DS_Residents, after «< все >»).
+    Private Shared Sub ChooseClient(form As Form, client As Integer)
+        Dim rows = DirectCast(form.GetType().GetField("DS_Residents", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form), DataSet).Tables(0).Rows.Cast(Of DataRow).ToList()
+        Dim i = rows.FindIndex(Function(r) CInt(r("RESIDENT_ID")) = client)
+        Assert.True(i >= 0)
+        Field(Of ComboBox)(form, "cmbResidents").SelectedIndex = i + 1
     End Sub
+
+    ' The rows of the table the report shown last was given (its data source).
+    Private Shared Function Reported(table As String) As DataRow()
+        Dim data = CType(GetType(CrystalDecisions.CrystalReports.Engine.ReportDocument).GetProperty("Tables", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Jobs12_ToDoTests.ShownReport().ReportSource), IList(Of DataTable))
+        Return data.Single(Function(t) t.TableName = table).Rows.Cast(Of DataRow).ToArray()
+    End Function
 
     ' 11.21 List of advance payments: the advance operation codes the user checks reach the report.
     <Fact>
