@@ -115,6 +115,7 @@ Public Class SqlStore
             If name = "GTD_INSERT" Then Return GtdInsert(args)
             If name = "U172_INFO_CHECK_COMPLIANCE" Then Return GasPaymentCheck(args)
             If name = "PS_LIST_SALDO" Then Return SaldoList(args)
+            If name = "SPR_SELECT_BY_RESIDENT_ID" Then Return CertificatesOf(args)
             If name.EndsWith("_CLEAR") Then Return Cleared(name.Substring(0, name.Length - "_CLEAR".Length), args)
             If name = "RESIDENTS_GROUP_DELETE" Then Cleared("RESIDENTS_GROUPS", args)
             If name = "RESIDENTS_DELETE" AndAlso ClientInUse(args) IsNot Nothing Then Return ClientInUse(args)
@@ -142,10 +143,12 @@ Public Class SqlStore
             If name = "VIOLATIONS_CHECK_RESIDENTS_TYPE" Then Return ClientsWithoutTypeOrResidence(args)
             If name = "F664_4_PERIOD_CALC_R1" Then Return PeriodSectionI(args, False)
             If name = "F664_4_CALC_R1" Then FixedReport(args) : PeriodSectionI(args, True)
-            ' A VBK logged as sent to the Bank of Russia is stamped with the time it was logged.
+            ' A VBK logged as sent to the Bank of Russia is stamped with the time it was logged, a statistical form received
+            ' (STAT_INSERT) with the time it is stored (D_LOAD).
             ' A notice logged in a journal of letters and notices (UVED_*_LOG_INSERT) is stamped with the time it is made when its generator passes none.
             If name.StartsWith("UVED_") AndAlso name.EndsWith("_LOG_INSERT") AndAlso Not args.Any(Function(a) a.Name.Equals("DATE_MAKE", StringComparison.OrdinalIgnoreCase)) Then args.Add(New SqlArg With {.Name = "DATE_MAKE", .Value = Now})
-            If name = "SEND_LOG_VBK_4212U_INSERT" AndAlso Not args.Any(Function(a) a.Name.Equals("D_SEND", StringComparison.OrdinalIgnoreCase)) Then args.Add(New SqlArg With {.Name = "D_SEND", .Value = Now})
+            Dim stamp = If(name = "SEND_LOG_VBK_4212U_INSERT", "D_SEND", If(name = "STAT_INSERT", "D_LOAD", Nothing))
+            If stamp IsNot Nothing AndAlso Not args.Any(Function(a) a.Name.Equals(stamp, StringComparison.OrdinalIgnoreCase)) Then args.Add(New SqlArg With {.Name = stamp, .Value = Now})
             If name.StartsWith("XML_VBK_") AndAlso Not name.StartsWith("XML_VBK_ZAPROS") AndAlso (name.EndsWith("_INSERT") OrElse name = "XML_VBK_UPDATE") Then name = VbkSections(name, args)
             Dim formed = FormedReport(name, args)
             If formed IsNot Nothing Then Return formed
@@ -237,6 +240,10 @@ Public Class SqlStore
             If info.Key <> "" AndAlso verb <> "INSERT" Then key = info.Key
             Dim t As Table = Nothing
             If tableName <> "" AndAlso Not tables.TryGetValue(tableName, t) Then t = New Table()
+            ' SPR_CONFIRM_INSERT_FROM_STAT (14.7): a statistical form changes its UK's PD of the same registration number (REGNUM),
+            ' answered as PD_ID; when the UK has none, the PD it adds is answered as PD_NEW_ID (PD_ID 0).
+            Dim formPd = If(name = "SPR_CONFIRM_INSERT_FROM_STAT", t.Rows.FirstOrDefault(Function(x) Normal(Cell(x, "PS_ID")) = Normal(passed("PS_ID")) AndAlso Normal(Cell(x, "REGNUM")) = Normal(passed("REGNUM"))), Nothing)
+            If formPd IsNot Nothing Then passed("PD_ID") = formPd("PD_ID") : verb = "UPDATE"
             Dim current As Dictionary(Of String, Object) = Nothing
             Dim newKey As Object = Nothing
             Dim selected As List(Of Dictionary(Of String, Object)) = Nothing
@@ -345,15 +352,6 @@ Public Class SqlStore
             If name = "LOG_IN_OUT_SELECT" AndAlso res.Sets.Count > 0 Then CodeNames(res.Sets(0))
             If name = "XML_VBK_ZAPROS_DFMVK_SELECT" AndAlso selected IsNot Nothing Then VbkRequestArchiveStatus(res.Sets(0), selected, passed)
             If (name = "SPR_CONFIRM_SELECT_SPD" OrElse name = "SPR_VAL_OPR_SELECT_SVO") AndAlso res.Sets.Count > 0 Then OnePerCertificate(res.Sets(0))
-            ' SPR_SELECT_BY_RESIDENT_ID (16.20): its certificates of currency operations (SPR_VAL_OPR) are of the kind «СВО» and carry
-            ' no UK number, which the list gives the certificates of supporting documents only.
-            If name = "SPR_SELECT_BY_RESIDENT_ID" AndAlso res.Sets.Count > 0 Then
-                For Each row In res.Sets(0).Rows
-                    For Each c In {"SPR_TYPE", "N_PS", "D_PS"}.Where(Function(x) res.Sets(0).Columns.Contains(x))
-                        row(res.Sets(0).Columns.IndexOf(c)) = If(c = "SPR_TYPE", CObj("СВО"), DBNull.Value)
-                    Next
-                Next
-            End If
             ' An electronic copy's NAME_PATH_URL, as its lists show it: the path or URL, else the name of the file kept here.
             If tableName = "GRAFIC_FILES" AndAlso res.Sets.Count > 0 Then
                 Dim url = res.Sets(0).Columns.IndexOf("NAME_PATH_URL"), p = res.Sets(0).Columns.IndexOf("PATH"), n = res.Sets(0).Columns.IndexOf("NAME_FILE")
@@ -395,6 +393,9 @@ Public Class SqlStore
                 res.Sets.Add(rs)
             Next
             If name = "DB_VAL_OPER_181I" AndAlso selected IsNot Nothing AndAlso res.Sets.Count > 1 Then res.Sets(1) = LoanSchedules(res.Sets(1).Columns, selected)
+            If name = "SPR_CONFIRM_INSERT_FROM_STAT" AndAlso newKey IsNot Nothing Then
+                res.Sets(0).Rows(0)(res.Sets(0).Columns.IndexOf("PD_ID")) = 0 : res.Sets(0).Rows(0)(res.Sets(0).Columns.IndexOf("PD_NEW_ID")) = newKey
+            End If
             If res.Sets.Count = 0 Then
                 Dim rs As New ResultSet()
                 rs.Columns.Add("RC")
@@ -2428,6 +2429,9 @@ Public Class SqlStore
             Case "N_ACCEPT_AKT", "D_ACCEPT_AKT", "N_PUNKT", "NPA"
                 ' A violation's norm, by its type (TYPES_VIOLATIONS).
                 If r.ContainsKey("VIOLATION_TYPE") AndAlso Not r.ContainsKey(column) Then Return Lookup("TYPES_VIOLATIONS", "VIOLATION_TYPE", Cell(r, "VIOLATION_TYPE"), If(column.ToUpperInvariant() = "NPA", "NAME_REGULATORY_ACT", column))
+            Case "SPR_CONFIRM_PD_ID"
+                ' A statistical form's PD (STAT_SELECT_FOR_REPORT): the PD that keeps the form's STAT_ID.
+                If r.ContainsKey("STAT_ID") Then Return Lookup("SPR_CONFIRM", "STAT_ID", Cell(r, "STAT_ID"), "PD_ID")
             Case "SPR_PS_ID"
                 ' A violation's UK, which the violation card keeps as PS_ID.
                 If r.ContainsKey("VIOLATION_ID") Then Return Cell(r, "PS_ID")
@@ -3121,6 +3125,27 @@ Public Class SqlStore
         Dim seen As New HashSet(Of String)
         rs.Rows.RemoveAll(Function(r) TypeOf r(i) Is DBNull OrElse Not seen.Add(Normal(r(i))))
     End Sub
+
+    ''' <summary>SPR_SELECT_BY_RESIDENT_ID (16.20, FrmStreamPrintSPR_138I): the client's certificates, one row per certificate
+    ''' (its first PD's or operation's) for @SPR_TYPE 0 both kinds, 1 those of supporting documents (SPR_CONFIRM, «СПД», one
+    ''' per UK and SPR_ID, with the UK's PS_ID and N_PS), 2 those of currency operations (SPR_VAL_OPR, «СВО», no UK number: the
+    ''' form prints them as such); @RESIDENT_ID and @PS_ID narrow both.</summary>
+    Private Function CertificatesOf(args As List(Of SqlArg)) As CallResult
+        Dim passed = args.Where(Function(a) {"RESIDENT_ID", "PS_ID"}.Contains(a.Name.ToUpperInvariant())).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim kind = args.Where(Function(a) a.Name.Equals("SPR_TYPE", StringComparison.OrdinalIgnoreCase)).Select(Function(a) Normal(a.Value)).DefaultIfEmpty("0").First()
+        Dim rs As New ResultSet()
+        rs.Columns.AddRange(procs("SPR_SELECT_BY_RESIDENT_ID").Sets(0))
+        For Each k In {"1:SPR_CONFIRM:СПД", "2:SPR_VAL_OPR:СВО"}
+            Dim f = k.Split(":"c), t As Table = Nothing, seen As New HashSet(Of String)
+            If (kind <> "0" AndAlso kind <> f(0)) OrElse Not tables.TryGetValue(f(1), t) Then Continue For
+            For Each r In t.Rows.Where(Function(x) Not TypeOf Cell(x, "SPR_ID") Is DBNull AndAlso Matches(x, passed, t) AndAlso seen.Add(If(f(0) = "1", Normal(Cell(x, "PS_ID")), "") & "/" & Normal(Cell(x, "SPR_ID"))))
+                rs.Rows.Add(rs.Columns.Select(Function(c) If(c = "SPR_TYPE", CObj(f(2)), If(c = "N_PS" AndAlso f(0) = "2", DBNull.Value, Value(r, c)))).ToArray())
+            Next
+        Next
+        Dim res As New CallResult()
+        res.Sets.Add(rs)
+        Return res
+    End Function
 
     ''' <summary>VIOLATIONS_CHECK_RESIDENTS_TYPE (the 173-FZ warning's check, FrmWARN_173_19_1): the bank's clients
     ''' (@BANK_ID; a NULL bank is the one bank's) of the user's net number (@NSET; 000 or none sees all) whose type of

@@ -34,10 +34,11 @@ Public Class Jobs14_FtsTests
         Return name
     End Function
 
-    ''' <summary>An ES of 347-П about one statistical form, named and laid out as FTS sends it (ESSF_BNK).</summary>
-    Private Shared Function StatEs(folder As String, nEs As Long, regn As String, nPc As String) As String
+    ''' <summary>An ES of 347-П about one statistical form, named and laid out as FTS sends it (ESSF_BNK); the form is
+    ''' numbered after the ES, or after the ES form (a correction of that ES's form).</summary>
+    Private Shared Function StatEs(folder As String, nEs As Long, regn As String, nPc As String, Optional form As Long = 0) As String
         Dim today = Date.Today
-        Dim regnum = "10702070/" & today.AddDays(-3).ToString("ddMMyy") & "/" & (nEs Mod 10000000).ToString("0000000")
+        Dim regnum = "10702070/" & today.AddDays(-3).ToString("ddMMyy") & "/" & (If(form = 0, nEs, form) Mod 10000000).ToString("0000000")
         Dim name = "SF" & regnum.Replace("/", "_") & "_B_" & regn & "_0000_" & today.ToString("yy") & nEs.ToString("0000000000") & ".xml"
         Dim d = Function(x As Date) x.ToString("dd'/'MM'/'yyyy")
         Dim xml = "<?xml version=""1.0"" encoding=""windows-1251""?>" & vbCrLf &
@@ -143,6 +144,8 @@ Public Class Jobs14_FtsTests
         Dim uk = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", resident, "@N_PS", nPc)
         Dim foreign = StatEs(esDir, nEs, "2000", nPc)
         Dim ours = StatEs(esDir, nEs + 1, "1000", nPc)
+        ' A later ES of the FTS about the same form (its registration number) changes the PD the first one added.
+        Dim corrected = StatEs(esDir, nEs + 2, "1000", nPc, nEs + 1)
         Dim listed As New List(Of String)
         Dim main = MainWindow()
         Dim kept = {Common.gPathFromFTS_347PP_EM, Common.gPathToFTS_347PP_KVIT, Common.gPathProtokol}
@@ -171,7 +174,7 @@ Public Class Jobs14_FtsTests
             Common.gPathToFTS_347PP_KVIT = kept(1)
             Common.gPathProtokol = kept(2)
         End Try
-        Assert.Equal({foreign, ours}, listed.ToArray())
+        Assert.Equal({foreign, ours, corrected}, listed.ToArray())
 
         Dim details = Rows(db.ConnectionString(), "STAT_ARJ_FTS_DETAILS_SELECT").Rows.Cast(Of DataRow)
         Dim ourRow = details.Single(Function(r) r("NFILE_ESSF").ToString() = ours)
@@ -180,11 +183,13 @@ Public Class Jobs14_FtsTests
         Assert.Equal(New String() {}, Rows(db.ConnectionString(), "STAT_ES_ERROR_SELECT", "@STAT_ARJ_FTS_DETAILS_ID", ourRow("STAT_ARJ_FTS_DETAILS_ID")).Rows.Cast(Of DataRow).Select(Function(r) r("KOD").ToString()).ToArray())
         Assert.Equal({"16"}, Rows(db.ConnectionString(), "STAT_ES_ERROR_SELECT", "@STAT_ARJ_FTS_DETAILS_ID", foreignRow("STAT_ARJ_FTS_DETAILS_ID")).Rows.Cast(Of DataRow).Select(Function(r) r("KOD").ToString()).ToArray())
         ' The statistical form of the right bank's ES is stored for the UK of its number and that UK's client, with its G10
-        ' list, and makes the UK's PD.
+        ' list, and makes the UK's PD, which its correction changes (one PD, of the correction).
         Dim form = Rows(db.ConnectionString(), "STAT_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("STAT_ARJ_FTS_DETAILS_ID").ToString() = CStr(ourRow("STAT_ARJ_FTS_DETAILS_ID")))
         Assert.Equal({nPc, CStr(resident), CStr(uk)}, {CStr(form("N_PC")), CStr(form("RESIDENT_ID")), CStr(form("PS_ID"))})
         Assert.Equal({"K-1"}, Rows(db.ConnectionString(), "STAT_G10_SELECT", "@STAT_ID", form("STAT_ID")).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("G10_NUMD"))).ToArray())
-        Assert.Equal({CStr(form("STAT_ID"))}, Rows(db.ConnectionString(), "UK_PD_SELECT", "@PS_ID", uk).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("STAT_ID"))).ToArray())
+        Dim correctedId = details.Single(Function(r) r("NFILE_ESSF").ToString() = corrected)("STAT_ARJ_FTS_DETAILS_ID")
+        Dim correction = Rows(db.ConnectionString(), "STAT_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("STAT_ARJ_FTS_DETAILS_ID").ToString() = CStr(correctedId))
+        Assert.Equal({CStr(correction("STAT_ID"))}, Rows(db.ConnectionString(), "UK_PD_SELECT", "@PS_ID", uk).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("STAT_ID"))).ToArray())
 
         For Each row In {ourRow, foreignRow}
             Dim kvit = Path.Combine(kvitDir, CStr(Rows(db.ConnectionString(), "STAT_ARJ_FTS_DETAILS_SELECT", "@NFILE_ESSF", row("NFILE_ESSF")).Rows(0)("KVIT_FILENAME")))
@@ -197,7 +202,9 @@ Public Class Jobs14_FtsTests
         Next
         Dim protocol = File.ReadAllText(Directory.GetFiles(protocols).Single(), Text.Encoding.Default)
         Assert.Contains(esDir, protocol)
-        Assert.Contains("Всего обработано ЭС    - 2", protocol)
+        Assert.Contains("Всего обработано ЭС    - 3", protocol)
+        ' The protocol names the PD the form added and the PD its correction changed, in that order.
+        Assert.True(protocol.IndexOf("<<добавлен ПД>>") >= 0 AndAlso protocol.IndexOf("<<добавлен ПД>>") < protocol.IndexOf("<<изменен ПД>>"), protocol)
     End Sub
 
     ''' <summary>
@@ -435,7 +442,8 @@ Public Class Jobs14_FtsTests
     End Sub
 
     ' 14.9 Список принятых из ФТС России ЭС со статистическими формами: the forms received by 14.7 (their time of
-    ' correction UPD_SF as the message gives it) are listed for the client of their UK and unloaded to Excel.
+    ' correction UPD_SF as the message gives it) are listed for the client of their UK, with the day they were loaded and
+    ' «Перейти к просмотру ПД» open for the PD they made, and unloaded to Excel.
     <Fact>
     Public Sub StatFormsList_ListsAndUnloadsToExcel()
         ReadBCCASSET()
@@ -447,6 +455,7 @@ Public Class Jobs14_FtsTests
         StatEs(esDir, nEs, "1000", nPc)
         Dim regnum = "10702070/" & Date.Today.AddDays(-3).ToString("ddMMyy") & "/" & (nEs Mod 10000000).ToString("0000000")
         Dim listed As New List(Of String)
+        Dim loaded As String = Nothing, canShow As Boolean
         Dim before = Directory.GetFiles(Path.GetTempPath(), "Книга*.xlsx").ToList()
         Dim main = MainWindow()
         Dim kept = {Common.gPathFromFTS_347PP_EM, Common.gPathToFTS_347PP_KVIT, Common.gPathProtokol}
@@ -469,6 +478,10 @@ Public Class Jobs14_FtsTests
                     For Each r As DataGridViewRow In f.gridSF.Rows
                         listed.Add(CStr(r.Cells("REGNUM").FormattedValue) & " " & CStr(r.Cells("NAMER").FormattedValue))
                     Next
+                    Dim ours = f.gridSF.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("REGNUM").FormattedValue) = regnum)
+                    f.gridSF.CurrentCell = ours.Cells("REGNUM")
+                    loaded = CStr(ours.Cells("D_LOAD").FormattedValue)
+                    canShow = f.btnShowPD.Enabled
                     f.btnExcel.PerformClick()
                 End Sub)
                 Run(main, "mnuSF_REPORTfromFTSMnu_Click")
@@ -481,6 +494,8 @@ Public Class Jobs14_FtsTests
         End Try
         ' The client chosen is that of the form's UK (its name in the list).
         Assert.Contains(regnum & " ООО «СФ»", listed)
+        Assert.Equal(Date.Today.ToString("dd.MM.yyyy"), loaded)
+        Assert.True(canShow)
         Dim written = Directory.GetFiles(Path.GetTempPath(), "Книга*.xlsx").Except(before).Where(
             Function(f)
                 Using book As New ClosedXML.Excel.XLWorkbook(f)

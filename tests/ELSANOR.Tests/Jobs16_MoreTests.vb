@@ -122,11 +122,11 @@ Public Class Jobs16_MoreTests
             CloseMainWindow()
         End Try
     End Sub
-    ' 16.20 Stream printing of certificates to files: the client's chosen SVO (one under a UK, one under none) are
-    ' listed as SVO and exported as PDFs named after the client's INN, the date presented and their numbers into the
-    ' chosen folder.
+    ' 16.20 Stream printing of certificates to files: the client's certificates, listed by the kind chosen (SPD with
+    ' their UK, SVO, one under a UK and one under none, listed as SVO), are exported as PDFs named after the client's
+    ' INN, the date presented, an SPD's UK number and their numbers into the chosen folder.
     <Fact>
-    Public Sub StreamPrintCertificates_ExportsTheChosenSvoToAFile()
+    Public Sub StreamPrintCertificates_ExportsTheChosenCertificatesToFiles()
         Dim name = "ООО «Справки " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
         Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@NAMER_S", name,
                             "@INN", "7701000020", "@TYPE", "U")
@@ -135,6 +135,10 @@ Public Class Jobs16_MoreTests
             Insert(db.ConnectionString(), "SPR_VAL_OPR_INSERT", "@VO_ID", "@RESIDENT_ID", client, "@SPR_ID", spr, "@PS_ID", If(spr = 8, CObj(uk), DBNull.Value), "@PRIZ_138", "2", "@N_UVED", "1",
                    "@D_SPR", New Date(2026, 3, 5), "@D_PRED", New Date(2026, 3, 6), "@NPP", 1, "@DIRECTION", "1", "@KODOP", "10100", "@VALP", "840", "@SUMP", 10D)
         Next
+        ' An SPD of the UK: its PD as the 181-И PD card saves it.
+        Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@PD_ID", "@RESIDENT_ID", client, "@PS_ID", uk, "@SPR_ID", 9, "@NPP", 1, "@KODD", "01_3",
+               "@D_PRED", New Date(2026, 3, 10), "@D_DOC", New Date(2026, 3, 2), "@N_GTD", "10130010/020326/0000020", "@VALP", "840", "@SUMP", 20D,
+               "@VALK", "840", "@SUMK", 20D, "@PRIZ_138", "2")
         Dim kinds As New List(Of String)
         Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "svo_" & Guid.NewGuid().ToString("N"))
         Dim main = MainWindow()
@@ -144,11 +148,13 @@ Public Class Jobs16_MoreTests
                     Sub(f)
                         f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(name)
                         f.chkSPR_First.Checked = True
-                        f.BtnFilter.PerformClick()
-                        For Each r In f.gridSPR.Rows.Cast(Of DataGridViewRow)
-                            f.gridSPR.ChooseRow(r.Index, True)
-                            kinds.Add(r.Cells("SPR_TYPE").FormattedValue & " " & r.Cells("SPR_ID").FormattedValue)
+                        ' «Справки о подтверждающих документах», «Справки о валютных операциях», then both, which are printed.
+                        For Each kind In {1, 2, 0}
+                            f.cmbSPR_TYPE.SelectedIndex = kind
+                            f.BtnFilter.PerformClick()
+                            kinds.Add(String.Join(", ", f.gridSPR.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("SPR_TYPE").FormattedValue & " " & r.Cells("SPR_ID").FormattedValue)))
                         Next
+                        f.gridSPR.ChooseAllRows(True)
                         f.ChkPrintToFile.Checked = True
                         f.tbPathToFile.Text = folder
                         f.chkCreateDirectory.Checked = False
@@ -158,8 +164,9 @@ Public Class Jobs16_MoreTests
                 Run(main, "mnuStreamingPrintSPD_Click")
                 Assert.Contains(answers.Texts, Function(t) t.Contains("Потоковая печать документов выполнена"))
             End Using
-            Assert.Equal({"СВО 7", "СВО 8"}, kinds.ToArray())
-            Assert.Equal({"SVO_7701000020_20260306_7.pdf", "SVO_7701000020_20260306_8.pdf"}, IO.Directory.GetFiles(folder).Select(Function(f) IO.Path.GetFileName(f)).OrderBy(Function(f) f).ToArray())
+            Assert.Equal({"СПД 9", "СВО 7, СВО 8", "СПД 9, СВО 7, СВО 8"}, kinds.ToArray())
+            Assert.Equal({"SPD_7701000020_20260310_26030020_1000_0000_1_1_9.pdf", "SVO_7701000020_20260306_7.pdf", "SVO_7701000020_20260306_8.pdf"},
+                         IO.Directory.GetFiles(folder).Select(Function(f) IO.Path.GetFileName(f)).OrderBy(Function(f) f, StringComparer.Ordinal).ToArray())
         Finally
             CloseMainWindow()
             If IO.Directory.Exists(folder) Then IO.Directory.Delete(folder, True)
