@@ -40,6 +40,8 @@ Public Class SqlStore
     Private snapshotOwner As Object
 
     Private Shared ReadOnly Verbs As String() = {"SELECT", "SEL", "INSERT", "UPDATE", "SET", "DELETE", "CLOSE", "AUTHORISE"}
+    ''' <summary>The columns of a receipt on a 4512-У message that an FNS receipt keeps apart (with _FNS).</summary>
+    Private Shared ReadOnly FnsReceipt As String() = {"REPLY", "REPLY_FILENAME", "D_REPLY", "STATUS_CHECK", "OPER", "TEL_OPER"}
 
     Public Sub New(folder As String)
         DataFile = Path.Combine(folder, DatabaseName & ".tsv")
@@ -97,6 +99,10 @@ Public Class SqlStore
             If name.EndsWith("_LOAD_FROM_CSV") Then name = name.Substring(0, name.Length - "_LOAD_FROM_CSV".Length) & "_INSERT"
             ' THIRD_PARTY_LOCK closes or opens a third party for editing as the *_CLOSE_OPEN procedures do (@PR_CLOSE).
             If name = "THIRD_PARTY_LOCK" Then name = "THIRD_PARTY_CLOSE_OPEN"
+            ' An FNS receipt on a 4512-У message (*_UPDATE_KVIT_FNS, *_UPDATE_STATUS_FNS, *_DELETE_REPLY_FNS) is kept beside the Bank
+            ' of Russia's: the procedure without _FNS, on the receipt's columns named with _FNS (FnsReceipt).
+            Dim fns = name.EndsWith("_FNS") AndAlso Not name.Contains("_SELECT_")
+            If fns Then name = name.Substring(0, name.Length - "_FNS".Length)
             If name = "RESIDENTS_MOVE" OrElse name = "PS_MOVE" OrElse name = "DOGOVOR_MOVE" Then Return MoveToClient(args)
             If name = "EXPORT_TO_SELNEZO" OrElse name = "EXPORT_TO_SELNEZO_BY_PART" OrElse name.EndsWith("_CHECK_BEFORE_EXPORT_TO_SELNEZO") Then Return ExportToClient(name, args)
             If CallFunction(name, args, res) Then Return res
@@ -116,6 +122,7 @@ Public Class SqlStore
             If name = "U172_INFO_CHECK_COMPLIANCE" Then Return GasPaymentCheck(args)
             If name = "PS_LIST_SALDO" Then Return SaldoList(args)
             If name.EndsWith("_CLEAR") Then Return Cleared(name.Substring(0, name.Length - "_CLEAR".Length), args)
+            If name.EndsWith("_DECADE_DELETE") Then Return PeriodCleared(name.Substring(0, name.Length - "_DECADE_DELETE".Length), args)
             If name = "RESIDENTS_GROUP_DELETE" Then Cleared("RESIDENTS_GROUPS", args)
             If name = "RESIDENTS_DELETE" AndAlso ClientInUse(args) IsNot Nothing Then Return ClientInUse(args)
             If name = "RESIDENTS_DELETE" OrElse name = "RESIDENTS_DELETE_ALL" Then ClientRowsDeleted(args)
@@ -187,13 +194,19 @@ Public Class SqlStore
             Next
             ' *_DELETE_REPLY (and U4498_ARHOS_DETAILS_DELETE_KVIT) delete the reply stored on the keyed row, not the row: the
             ' file, its name and date the loaders wrote are cleared.
-            Dim replyCleared = If(name.EndsWith("_DELETE_REPLY"), {"REPLY", "REPLY_FILENAME", "D_REPLY"}, If(name.EndsWith("_DELETE_KVIT"), {"KVIT", "KVIT_FILENAME", "KVIT_DATE"}, Nothing))
+            ' U4498_ARHOS_KVIT_UPDATE sets the archive's notice as passed: a part not passed is cleared («Удалить информацию ИЭС»
+            ' passes none; a save sends the stored notice again).
+            Dim replyCleared = If(name.EndsWith("_DELETE_REPLY"), {"REPLY", "REPLY_FILENAME", "D_REPLY"}, If(name.EndsWith("_DELETE_KVIT"), {"KVIT", "KVIT_FILENAME", "KVIT_DATE"},
+                               If(name = "U4498_ARHOS_KVIT_UPDATE", {"KVIT", "KVIT_FILENAME", "KVIT_FILEPATH", "KVIT_DATE", "KVIT_REZ_ARH", "KVIT_OPER", "KVIT_TEL_OPER", "PRIM"}, Nothing)))
             If replyCleared IsNot Nothing Then
                 verb = "UPDATE"
-                For Each c In replyCleared
+                For Each c In replyCleared.Where(Function(x) Not passed.ContainsKey(x))
                     passed(c) = DBNull.Value
                 Next
             End If
+            If fns Then passed = passed.ToDictionary(Function(kv) If(FnsReceipt.Contains(kv.Key.ToUpperInvariant()), kv.Key & "_FNS", kv.Key), Function(kv) kv.Value, StringComparer.OrdinalIgnoreCase)
+            ' A header of the journals' «Детализация» (*_SELECT_BY_FILE_ID) gets its archive as @FILE: its FILE_ID.
+            If name.EndsWith("_SELECT_BY_FILE_ID") AndAlso passed.ContainsKey("FILE") Then passed("FILE_ID") = passed("FILE")
             ' PS_UK_CONVERT brings back to 138-И (@PRIZ_138 1) only a contract registered before 01.03.2018; a later one: return 30.
             If name = "PS_UK_CONVERT" AndAlso passed.ContainsKey("PRIZ_138") AndAlso Normal(passed("PRIZ_138")) = "1" AndAlso passed.ContainsKey("PS_ID") Then
                 Dim registered = Lookup("PS", "PS_ID", passed("PS_ID"), "D_PS")
@@ -1902,6 +1915,20 @@ Public Class SqlStore
         Return res
     End Function
 
+    ''' <summary>*_DECADE_DELETE («Очистка журнала» of 4498-У): the archives of the period (@BANK_ID, @YEAR, @MONTH, @DECADE)
+    ''' go with their lines (*_DETAILS of their key). (No notice is kept on the VBK and SPD archives, so none is refused: 10.)</summary>
+    Private Function PeriodCleared(tableName As String, args As List(Of SqlArg)) As CallResult
+        Dim t As Table = Nothing, details As Table = Nothing
+        If Not tables.TryGetValue(tableName, t) Then Return StatusAnswer(0)
+        Dim given = args.Where(Function(a) Not a.Name.StartsWith("#") AndAlso Not IsStatus(a.Name) AndAlso t.Columns.Contains(a.Name, StringComparer.OrdinalIgnoreCase)).ToList()
+        Dim period = t.Rows.Where(Function(r) given.All(Function(a) Normal(Cell(r, a.Name)) = Normal(a.Value))).ToList()
+        Dim key = keys(tableName)
+        If tables.TryGetValue(tableName & "_DETAILS", details) Then details.Rows.RemoveAll(Function(d) period.Any(Function(r) Normal(Cell(r, key)) = Normal(Cell(d, key))))
+        t.Rows.RemoveAll(Function(r) period.Contains(r))
+        Save()
+        Return StatusAnswer(0)
+    End Function
+
     ''' <summary>A *_CLEAR procedure (RESIDENTS_GROUPS_CLEAR: a group's members before those chosen are written again;
     ''' VK_INF_TUNER_CLEAR: the user's informer filter before it is saved again) removes the rows of its table that hold
     ''' every passed value that is one of its columns (@UID where the rows keep whose they are); RESIDENTS_GROUP_DELETE so
@@ -2570,7 +2597,8 @@ Public Class SqlStore
             Dim details As Table = Nothing
             If Not tables.TryGetValue("U4498_ARHOS_DETAILS", details) Then details = New Table()
             AddRow("U4498_ARHOS_DETAILS", details, New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {
-                {"BANK_ID", Cell(row, "BANK_ID")}, {"ARJ_ID", row("ARJ_ID")}, {"OS_ID", NextId(details, "OS_ID")}, {"OS_FILENAME", row("OS_FILENAME")}, {"VIOLATIONS_COUNT", chosen.Count}})
+                {"BANK_ID", Cell(row, "BANK_ID")}, {"ARJ_ID", row("ARJ_ID")}, {"OS_ID", NextId(details, "OS_ID")}, {"OS_FILENAME", row("OS_FILENAME")}, {"VIOLATIONS_COUNT", chosen.Count},
+                {"NUM_OS", numArj}, {"DATE_OS", day}, {"OS_D_MAKE", row("ARJ_D_CREATE")}})
             res = StatusAnswer(0)
             For Each k In {"ARJ_ID", "NUM_ARJ", "ARJ_FILENAME", "OS_FILENAME"}
                 res.Outputs(k) = row(k)
@@ -2786,13 +2814,17 @@ Public Class SqlStore
 
     ''' <summary>U4512_ESVT_DETAILS_SELECT_WITH_KVIT_FNS and the ECVT one: each message with its archive's NUM_F, DATE_F, DATE_O
     ''' and ARJFILENAME (the U4512_ESVT / U4512_ECVT row of its FILE_ID), only those of the archives numbered @NUM_F_BEG to
-    ''' @NUM_F_END, made @DATE_F_BEG to @DATE_F_END and sent @DATE_O_BEG to @DATE_O_END (NULL: open).</summary>
+    ''' @NUM_F_END, made @DATE_F_BEG to @DATE_F_END and sent @DATE_O_BEG to @DATE_O_END (NULL: open); its receipt is the FNS one.</summary>
     Private Sub MessagesWithArchive(name As String, rs As ResultSet, passed As Dictionary(Of String, Object))
         Dim archives As Table = Nothing
         If Not tables.TryGetValue(name.Substring(0, name.IndexOf("_DETAILS_", StringComparison.Ordinal)), archives) Then archives = New Table()
         Dim fileID = rs.Columns.IndexOf("FILE_ID")
         If fileID < 0 Then Return
         For Each row In rs.Rows.ToList()
+            ' The receipt this list shows is the FNS one (kept with _FNS), not the Bank of Russia's.
+            For Each c In FnsReceipt.Where(Function(x) rs.Columns.Contains(x))
+                row(rs.Columns.IndexOf(c)) = If(rs.Columns.Contains(c & "_FNS"), row(rs.Columns.IndexOf(c & "_FNS")), DBNull.Value)
+            Next
             Dim archive = archives.Rows.FirstOrDefault(Function(a) Normal(Cell(a, "FILE_ID")) = Normal(row(fileID)))
             For Each c In {"NUM_F", "DATE_F", "DATE_O", "ARJFILENAME"}.Where(Function(x) rs.Columns.Contains(x) AndAlso archive IsNot Nothing)
                 row(rs.Columns.IndexOf(c)) = Cell(archive, c)

@@ -238,10 +238,10 @@ Public Class TdsType
     Public Shared Function ForValue(v As Object, columnName As String) As TdsType
         If v Is Nothing OrElse TypeOf v Is DBNull Then
             Dim n = columnName.ToUpperInvariant()
-            If n = "RC" OrElse n.EndsWith("_ID") OrElse n = "ID" OrElse n.StartsWith("COUNT") Then Return New TdsType(INTN, 4)
+            If n = "RC" OrElse n.EndsWith("_ID") OrElse n = "ID" OrElse n.StartsWith("COUNT") OrElse n = "STATUS_CHECK" OrElse n = "STATUS_CHECK_FNS" Then Return New TdsType(INTN, 4)
             If n.StartsWith("D_") OrElse n.StartsWith("DATE") Then Return New TdsType(DATETIMN, 8)
-            ' A stored reply's file (REPLY) is varbinary, also when none is stored.
-            If n = "REPLY" Then Return New TdsType(BIGVARBINARY, &HFFFF)
+            ' A stored reply's file (REPLY, an FNS receipt's REPLY_FNS) is varbinary, also when none is stored.
+            If n = "REPLY" OrElse n = "REPLY_FNS" Then Return New TdsType(BIGVARBINARY, &HFFFF)
             Return New TdsType(NVARCHAR, 8000)
         End If
         Select Case True

@@ -481,6 +481,7 @@ Public Class Jobs13_BuildTests
     ' 13.23 4498-У → Формирование ЭВБК и архивных файлов: for the decade's violation of 173-ФЗ art. 19 on a contract, the
     ' electronic VBK of the UK is written under its name and listed for the archive, which is named for the period as the
     ' first of the day; the VBK is packed into that archive in the archive folder, which is registered.
+    ' 13.23 «Очистка журнала» then takes the period's archive and its lines out of the journal: the next archive is number 1 again.
     <Fact>
     Public Sub ElectronicVbk_WritesTheViolatingUksVbk()
         Dim nPs As String = Nothing, psID As Integer
@@ -494,8 +495,9 @@ Public Class Jobs13_BuildTests
                                "@PR_USER_ADD", "Рекомендовано системой", "@PS_IV_I_ID", 1, "@VIOLATION_NPP", 1, "@PR_TO_REPORT", 1)
         Dim vbk = NewFolder(), archives = NewFolder()
         Dim listed As New List(Of String)
-        Dim archive As String = Nothing
+        Dim archive As String = Nothing, made As Integer() = Nothing, renumbered As String = Nothing
         Dim before = Rows(db.ConnectionString(), "U4498_ARHVBK_SELECT").Rows.Count
+        Dim lines = Rows(db.ConnectionString(), "U4498_ARHVBK_DETAILS_SELECT").Rows.Count
         Dim main = MainWindow()
         Dim kept = {Common.gPathToVBK4498U, Common.gPathToARJ4498U_VBK}
         Common.gPathToVBK4498U = vbk
@@ -513,8 +515,13 @@ Public Class Jobs13_BuildTests
                     listed.AddRange(f.gridVBK.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("UNK").FormattedValue)))
                     f.gridVBK.ChooseAllRows(True)
                     f.btnMakeFile.PerformClick()
+                    made = {Rows(db.ConnectionString(), "U4498_ARHVBK_SELECT").Rows.Count, Rows(db.ConnectionString(), "U4498_ARHVBK_DETAILS_SELECT").Rows.Count}
+                    f.btnClearLog.PerformClick()
+                    renumbered = f.tbNUM_F.Text
                 End Sub)
+                answers.Yes = True
                 Run(main, "mnu4498U_MakeVBK_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Информация удалена из журнала."))
                 Assert.Contains(answers.Texts, Function(t) t.Contains("- обработано c ошибками    :   0"))
                 Assert.Contains(answers.Texts, Function(t) t.Contains(archive & vbCrLf & "успешно сформирован."))
             End Using
@@ -530,12 +537,15 @@ Public Class Jobs13_BuildTests
         Assert.Contains(nPs, listed)
         Assert.Equal("ARHVBK250601_1000_0000_" & Format(Common.gBaseDate, "yyyyMMdd") & "_001.arj", archive)
         Assert.Contains(name, ArjListing(Path.Combine(archives, archive)))
-        Assert.Equal(before + 1, Rows(db.ConnectionString(), "U4498_ARHVBK_SELECT").Rows.Count)
+        Assert.Equal({before + 1, lines + 1}, made)
+        Assert.Equal({before, lines}, {Rows(db.ConnectionString(), "U4498_ARHVBK_SELECT").Rows.Count, Rows(db.ConnectionString(), "U4498_ARHVBK_DETAILS_SELECT").Rows.Count})
+        Assert.Equal("1", renumbered)
     End Sub
 
     ' 13.24 4498-У → Формирование ЭСПД и архивных файлов: the decade's violation with its certificate (СПД) is listed; its
     ' electronic copy is made from the certificate's print, kept and matched to the violation; the ЭСПД is written under
-    ' its name into the day's folder and packed into the day's first archive in the archive folder.
+    ' its name into the day's folder and packed into the day's first archive in the archive folder. «Очистка журнала» then
+    ' takes the period's archive and its lines out of the journal: the next archive is number 1 again.
     <Fact>
     Public Sub Espd_MakesTheCopyAndWritesTheEspd()
         Dim nPs As String = Nothing, psID As Integer
@@ -549,7 +559,8 @@ Public Class Jobs13_BuildTests
                                "@RESIDENT_ID", client, "@PS_ID", psID, "@SPR_TYPE", "SPR_CONFIRM", "@PD_ID", pd, "@VIOLATION_NPP", 1)
         Dim espd = NewFolder(), archives = NewFolder()
         Dim listed As New List(Of Integer)
-        Dim ticked As Boolean
+        Dim ticked As Boolean, made As Integer() = Nothing, renumbered As String = Nothing
+        Dim before = {Rows(db.ConnectionString(), "U4498_ARHSPD_SELECT").Rows.Count, Rows(db.ConnectionString(), "U4498_ARHSPD_DETAILS_SELECT").Rows.Count}
         Dim main = MainWindow()
         Dim kept = Common.gPathTemp
         Common.gPathTemp = NewFolder()
@@ -569,11 +580,15 @@ Public Class Jobs13_BuildTests
                     f.tbESPDFolder.Text = espd
                     f.gridSPD.ChooseAllRows(True)
                     f.btnCreateArchive.PerformClick()
+                    made = {Rows(db.ConnectionString(), "U4498_ARHSPD_SELECT").Rows.Count, Rows(db.ConnectionString(), "U4498_ARHSPD_DETAILS_SELECT").Rows.Count}
+                    f.btnClearLog.PerformClick()
+                    renumbered = f.tbNUM_F.Text
                 End Sub)
                 answers.Yes = True
                 Run(main, "mnu4498U_MakeESPD_Click")
                 Assert.Contains(answers.Texts, Function(t) t.Contains("Формирование электронных копий и сопоставление с ними документов выполнено."))
                 Assert.Contains(answers.Texts, Function(t) t.Contains("ARHSPD250701_1000_0000_" & Format(Common.gBaseDate, "yyyyMMdd") & "_001.arj") AndAlso t.Contains("успешно сформирован"))
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Информация удалена из журнала."))
             End Using
         Finally
             CloseMainWindow()
@@ -581,6 +596,9 @@ Public Class Jobs13_BuildTests
         End Try
         Assert.Equal({violation}, listed)
         Assert.True(ticked)
+        Assert.Equal({before(0) + 1, before(1) + 1}, made)
+        Assert.Equal(before, {Rows(db.ConnectionString(), "U4498_ARHSPD_SELECT").Rows.Count, Rows(db.ConnectionString(), "U4498_ARHSPD_DETAILS_SELECT").Rows.Count})
+        Assert.Equal("1", renumbered)
         Dim matched = Rows(db.ConnectionString(), "VIOLATIONS_SELECT", "@RESIDENT_ID", client).Rows.Cast(Of DataRow).Single()
         Dim copy = Rows(db.ConnectionString(), "GRAFIC_FILES_SELECT_BY_ID", "@RESIDENT_ID", client, "@FILES_ID", CInt(matched("GF_FILES_ID"))).Rows(0)
         Rows(db.ConnectionString(), "VIOLATIONS_DELETE", "@VIOLATION_ID", violation)
@@ -596,7 +614,8 @@ Public Class Jobs13_BuildTests
     ' database registers with its message: the message is written under its name into the day's folder, declared utf-8,
     ' packed into the registered archive in the archive folder, and the protocol lists the violation with its counts.
     ' 13.26 Журнал регистрации архивных файлов ЭС then lists that archive; «Прием ИЭС» stores the CB's IES on it, and the
-    ' archive is deleted; before, its «Детализация» lists the archive's message with its violation («Всего ЭС» 1).
+    ' archive is deleted; before, its «Детализация» lists the archive's message with its violation («Всего ЭС» 1), number,
+    ' date and time made; «Удалить информацию ИЭС» clears the stored IES (its file, date, status, operator).
     <Fact>
     Public Sub ViolationsMessage_WritesTheMessageAndPacksItIntoTheArchive()
         ReadBCCASSET()
@@ -652,6 +671,7 @@ Public Class Jobs13_BuildTests
             "<UV><IDNOR>" & regnb.Substring(0, 4) & "_" & regnb.Substring(5, 4) & "</IDNOR><ARH>" & arj & "</ARH>" &
             "<REZ_ARH>Архивный файл не принят</REZ_ARH><DATE_UV>10.01.2024</DATE_UV><TIME_UV>12:00:00</TIME_UV><OPER>Петров</OPER><TEL_OPER>1</TEL_OPER></UV>")
         Dim listed As New List(Of String), stored As DataRow = Nothing, messagesShown As New List(Of String), countOs As Object = Nothing
+        Dim cleared As String = Nothing
         main = MainWindow()
         Try
             Using answers = New ModalAnswers().
@@ -670,20 +690,35 @@ Public Class Jobs13_BuildTests
                         grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells("ARJ_ID").Value) = id).Cells("ARJ_FILENAME")
                         countOs = grid.CurrentRow.Cells("COUNT_OS").Value
                         f.btnEdit.PerformClick()
-                        f.btnDel.PerformClick()
                     End Sub).
                 Answer(Of Frm4498U_ARHOS_JOURNAL_DETAILS)(
-                    Sub(f) messagesShown.AddRange(CType(f.GridDoc, DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("OS_FILENAME").Value & " " & r.Cells("VIOLATIONS_COUNT").Value))))
+                    Sub(f) messagesShown.AddRange(CType(f.GridDoc, DataGridView).Rows.Cast(Of DataGridViewRow).Select(
+                        Function(r) String.Format("{0} {1} {2} {3:dd.MM.yyyy} {4:dd.MM.yyyy HH:mm:ss}", r.Cells("OS_FILENAME").Value, r.Cells("VIOLATIONS_COUNT").Value,
+                                                  r.Cells("NUM_OS").Value, r.Cells("DATE_OS").Value, r.Cells("OS_D_MAKE").Value))))
                 answers.Yes = True
                 Run(main, "mnuARH_ES_Journal_Click")
                 Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("Ошибка"))
                 Assert.Contains(answers.Texts, Function(t) t.Contains("Сохранено ИЭС: 1."))
             End Using
+            Using answers = New ModalAnswers().Answer(Of Frm4498U_ARHOS_JOURNAL)(
+                Sub(f)
+                    Dim grid = CType(f.GridDoc, DataGridView)
+                    grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells("ARJ_ID").Value) = id).Cells("ARJ_FILENAME")
+                    f.btnDelReplyInDB.PerformClick()
+                    Dim row = Rows(db.ConnectionString(), "U4498_ARHOS_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CInt(r("ARJ_ID")) = id)
+                    cleared = f.LblImageInDB.Text & "|" & String.Join("|", {"KVIT", "KVIT_FILENAME", "KVIT_DATE", "KVIT_REZ_ARH", "KVIT_OPER"}.Select(Function(c) row(c).ToString()))
+                    f.btnDel.PerformClick()
+                End Sub)
+                answers.Yes = True
+                Run(main, "mnuARH_ES_Journal_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Изменения внесены в базу данных."))
+            End Using
         Finally
             CloseMainWindow()
         End Try
         Assert.Contains(arj, listed)
-        Assert.Equal({osName & " 1"}, messagesShown)
+        Assert.Equal({String.Format("{0} 1 {1} {2:dd.MM.yyyy} {3:dd.MM.yyyy HH:mm:ss}", osName, archive("NUM_ARJ"), archive("DATE_F"), archive("ARJ_D_CREATE"))}, messagesShown)
+        Assert.Equal("|||||", cleared)
         Assert.Equal(1, CInt(countOs))
         Assert.Equal({"2", "Петров", "UV_1.xml"}, {stored("KVIT_REZ_ARH").ToString(), stored("KVIT_OPER").ToString(), stored("KVIT_FILENAME").ToString()})
         Assert.DoesNotContain(Rows(db.ConnectionString(), "U4498_ARHOS_SELECT").Rows.Cast(Of DataRow), Function(r) CInt(r("ARJ_ID")) = id)

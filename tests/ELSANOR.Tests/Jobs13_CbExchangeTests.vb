@@ -476,18 +476,25 @@ Public Class Jobs13_CbExchangeTests
     End Sub
 
     ' 13.4 (receipts) 4512-У → ЭСВТ → Приём квитанций о принятии (непринятии) ЭСВТ: the CB's receipt that one message
-    ' was not accepted marks that message with the receipt stored. (13.8, 13.12, 13.16, 13.32, 13.36 likewise.)
+    ' was not accepted marks that message with the receipt stored. (13.8, 13.12, 13.16, 13.32, 13.36 likewise.) The FNS
+    ' receipt on the same message (N…, «ЭСВТ получено») is kept apart: the journal of FNS receipts shows it, and deletes
+    ' it there, while the Bank of Russia's stays on the message.
     <Fact>
     Public Sub EsvtReceipt_MarksTheMessageNotAccepted()
         ReadBCCASSET()
         Dim nPs = (New Random().Next(10000000, 99999999)).ToString() & "/1000/0000/1/1"
-        Insert(db.ConnectionString(), "U4512_ESVT_DETAILS_INSERT", "@NPP_ID", "@FILE_ID", 1, "@N_PC", nPs,
+        Insert(db.ConnectionString(), "U4512_ESVT_DETAILS_INSERT", "@NPP_ID", "@BANK_ID", 1, "@FILE_ID", 1, "@N_PC", nPs,
                "@D_ES", New Date(2026, 12, 10, 9, 0, 0), "@SIZE_ES", 2048, "@ND", "1")
         Dim folder = NewFolder()
         Dim receipt = Path.Combine(folder, "E" & VK.MakeXMlFileName_138(nPs).Substring(1))
         File.WriteAllText(receipt, "<?xml version=""1.0"" encoding=""windows-1251""?><KVIT><REZ_ES>ЭСВТ не принято</REZ_ES>" &
                           "<DATE_ES>10/12/2026</DATE_ES><TIME_ES>09:00:00</TIME_ES><DATE_KVIT>11/12/2026</DATE_KVIT><TIME_KVIT>15:30:00</TIME_KVIT>" &
                           "<SIZE_ES>2048</SIZE_ES><OPER>ЦБ</OPER><TEL_OPER>1</TEL_OPER></KVIT>", Text.Encoding.GetEncoding(1251))
+        Dim fns = Path.Combine(folder, "N" & VK.MakeXMlFileName_138(nPs).Substring(1))
+        File.WriteAllText(fns, "<?xml version=""1.0"" encoding=""windows-1251""?><KVIT><REZ_ES>ЭСВТ получено</REZ_ES>" &
+                          "<DATE_ES>10/12/2026</DATE_ES><TIME_ES>09:00:00</TIME_ES><DATE_KVIT>12/12/2026</DATE_KVIT><TIME_KVIT>10:00:00</TIME_KVIT>" &
+                          "<SIZE_ES>2048</SIZE_ES><OPER>ФНС</OPER><TEL_OPER>2</TEL_OPER></KVIT>", Text.Encoding.GetEncoding(1251))
+        Dim fnsShown As String = Nothing, fnsLeft As Object = Nothing
         Dim main = MainWindow()
         Dim kept = Common.gPathToESC4512U_KVIT
         Common.gPathToESC4512U_KVIT = folder
@@ -495,6 +502,20 @@ Public Class Jobs13_CbExchangeTests
             Using answers = New ModalAnswers().Answer(Of Frm4512U_ESVT_KVIT)(Sub(f) f.btnSaveKvitok.PerformClick())
                 Run(main, "mnuESVT_Kvit_Click")
                 Assert.Contains(answers.Texts, Function(t) t.Contains("Приём квитанций осуществлён успешно."))
+            End Using
+            Dim fnsListed = Rows(db.ConnectionString(), "U4512_ESVT_DETAILS_SELECT_WITH_KVIT_FNS").Rows.Cast(Of DataRow).Single(Function(r) r("N_PC").ToString() = nPs)
+            Assert.Equal({Path.GetFileName(fns), "12.12.2026 10:00"}, {CStr(fnsListed("REPLY_FILENAME")), Format(fnsListed("D_REPLY"), "dd.MM.yyyy HH:mm")})
+            Using answers = New ModalAnswers().Answer(Of Frm4512U_ESVT_JOURNAL_KVIT_RECEIVE)(
+                Sub(f)
+                    Dim rows = Field(Of DataSet)(f, "DS").Tables(0).Rows.Cast(Of DataRow).ToList()
+                    f.GridDoc.CurrentRowIndex = rows.FindIndex(Function(r) r("N_PC").ToString() = nPs)
+                    fnsShown = f.LblImageInDB.Text
+                    f.btnDelReplyInDB.PerformClick()
+                    fnsLeft = Field(Of DataSet)(f, "DS").Tables(0).Rows.Cast(Of DataRow).Single(Function(r) r("N_PC").ToString() = nPs)("REPLY_FILENAME")
+                End Sub)
+                answers.Yes = True
+                Run(main, "mnuESVT_Journal_Kvit_Click")
+                Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("Ошибка"))
             End Using
         Finally
             CloseMainWindow()
@@ -504,6 +525,8 @@ Public Class Jobs13_CbExchangeTests
         Assert.Equal(1, CInt(message("STATUS_CHECK")))
         Assert.Equal(New Date(2026, 12, 11, 15, 30, 0), CDate(message("D_REPLY")))
         Assert.Equal(Path.GetFileName(receipt), CStr(message("REPLY_FILENAME")))
+        Assert.Equal("В базе данных есть файл с квитанцией из ФНС: " & Path.GetFileName(fns), fnsShown)
+        Assert.Equal(DBNull.Value, fnsLeft)
     End Sub
 
 End Class
