@@ -44,6 +44,7 @@ Partial Public Class FrmSPR_VAL_OPRD_138I
         Me.tbD_SPR.Text = ""
         Me.cmbDIRECTION.SelectedIndex = -1
         Me.cmbKODOP.Text = ""
+        Me.cmbKODOP.SelectedIndex = -1
         Me.cmbVALP.Text = ""
         Me.cmbVALP.SelectedIndex = -1
         Me.tbSUMP.Text = ""

@@ -32,6 +32,7 @@ Partial Public Class FrmSPR_VAL_OPRD
         tbD_SPR.Text = ""
         cmbDIRECTION.SelectedIndex = -1
         cmbKODOP.Text = ""
+        cmbKODOP.SelectedIndex = -1
         cmbVALP.Text = ""
         cmbVALP.SelectedIndex = -1
         tbSUMP.Text = ""
