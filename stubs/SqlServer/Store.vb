@@ -3056,7 +3056,8 @@ Public Class SqlStore
     ''' of the version @DOG_NPP (0 or none: all), @TYPE 1 those written off to a UK, 2 the others (none: all, so _ALL). UK_OPLATA_SELECT: a UK's payments,
     ''' OPLATA rows (OPLATA_TYPE 0) and those of its VBK, OPLATA_VBK rows (OPLATA_TYPE 1, OPL_ID their OPL_VBK_ID); CRP_VBK_OPLATA_138
     ''' (a credit VBK's operations) the same, those up to @D_CALC, by date. UK_PD_SELECT: a UK's PD so, SPR_CONFIRM rows (PD_TYPE 0)
-    ''' and SPR_CONFIRM_VBK rows (PD_TYPE 1, PD_ID their PD_VBK_ID), each of its subsection of section III.</summary>
+    ''' and SPR_CONFIRM_VBK rows (PD_TYPE 1, PD_ID their PD_VBK_ID), each of its subsection of section III; a credit UK's
+    ''' by the credit card's codes (5, 3).</summary>
     Private Function PaymentsOf(name As String, args As List(Of SqlArg)) As CallResult
         Dim passed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
         For Each a In args
@@ -3068,12 +3069,16 @@ Public Class SqlStore
         Dim pds = name = "UK_PD_SELECT"
         Dim own = If(pds, "SPR_CONFIRM", "OPLATA"), vbk = If(pds, "SPR_CONFIRM_VBK", "OPLATA_VBK")
         Dim kind = If(pds, "PD_TYPE", "OPLATA_TYPE"), id = If(pds, "PD_ID", "OPL_ID"), vbkId = If(pds, "PD_VBK_ID", "OPL_VBK_ID")
+        ' A credit UK's card knows its PD by codes of its own: 5 the bank's, 3 those of a transferred VBK.
+        Dim uk = rowsOf("PS").FirstOrDefault(Function(x) Normal(Cell(x, "PS_ID")) = arg("PS_ID"))
+        Dim ownKind = 0, vbkKind = 1
+        If pds AndAlso uk IsNot Nothing AndAlso Normal(Value(uk, "IS_CONTRACT")) = "0" Then ownKind = 5 : vbkKind = 3
         If name <> "DOGOVOR_SELECT_LIST_OPLATA" Then
             For Each r In rowsOf(own).Where(Function(x) Normal(Cell(x, "PS_ID")) = arg("PS_ID"))
-                found.Add(Tuple.Create(0, r))
+                found.Add(Tuple.Create(ownKind, r))
             Next
             For Each r In rowsOf(vbk).Where(Function(x) Normal(Cell(x, "PS_ID")) = arg("PS_ID"))
-                found.Add(Tuple.Create(1, r))
+                found.Add(Tuple.Create(vbkKind, r))
             Next
         Else
             Dim uks = rowsOf("PS").Where(Function(x) Normal(Cell(x, "DOG_ID")) = arg("DOG_ID")).Select(Function(x) Normal(Cell(x, "PS_ID"))).ToList()
@@ -3098,7 +3103,7 @@ Public Class SqlStore
         rs.Columns.AddRange(cols)
         For Each f In found
             rs.Rows.Add(cols.Select(Function(c) If(c.Equals(kind, StringComparison.OrdinalIgnoreCase), CObj(f.Item1),
-                                               If(f.Item1 = 1 AndAlso c.Equals(id, StringComparison.OrdinalIgnoreCase), Cell(f.Item2, vbkId),
+                                               If(f.Item1 = vbkKind AndAlso c.Equals(id, StringComparison.OrdinalIgnoreCase), Cell(f.Item2, vbkId),
                                                If(TypeOf Cell(f.Item2, c) Is DBNull, Computed(c, f.Item2), Cell(f.Item2, c))))).ToArray())
         Next
         ' A PD's subsection of section III as its card keeps it ('2' III.II; '1' or, from a card that does not ask, none: III.I).
