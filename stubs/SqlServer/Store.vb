@@ -268,7 +268,8 @@ Public Class SqlStore
                     For Each kv In passed
                         If Not IsStatus(kv.Key) Then current(kv.Key) = Typed(kv.Key, kv.Value)
                     Next
-                    If key IsNot Nothing AndAlso key.Contains("+") Then key = key.Split("+"c)(0)
+                    ' A key of parts hands out its first part; led by the bank (a bank's month), the caller gives it whole.
+                    If key IsNot Nothing AndAlso key.Contains("+") Then key = If(key.StartsWith("BANK_ID+"), Nothing, key.Split("+"c)(0))
                     If key IsNot Nothing Then
                         Dim max = 0L
                         For Each r In t.Rows
@@ -507,8 +508,10 @@ Public Class SqlStore
     Private Shared Function IsKeyRow(r As Dictionary(Of String, Object), passed As Dictionary(Of String, Object), key As String) As Boolean
         ' A key passed as NULL (delete by the journal's filter): the other keys filter, a NULL one skipping its condition.
         Dim byFilter = key IsNot Nothing AndAlso passed.ContainsKey(key) AndAlso TypeOf passed(key) Is DBNull
-        ' A key of parts (a contract's DOG_ID+DOG_NPP): the row of every part passed, all versions when only the first is.
-        If key IsNot Nothing AndAlso key.Contains("+") AndAlso passed.ContainsKey(key.Split("+"c)(0)) Then Return key.Split("+"c).All(Function(k) Not passed.ContainsKey(k) OrElse Normal(Cell(r, k)) = Normal(passed(k)))
+        ' A key of parts (a contract's DOG_ID+DOG_NPP): the row of every part passed, all versions when only the first is; a
+        ' part passed also as <part>_ORIGINAL (a change of the part itself) by that; NULL and '' the same.
+        Dim part = Function(k As String) Normal(If(passed.ContainsKey(k & "_ORIGINAL"), passed(k & "_ORIGINAL"), passed(k))).Replace(ChrW(0), "")
+        If key IsNot Nothing AndAlso key.Contains("+") AndAlso passed.ContainsKey(key.Split("+"c)(0)) Then Return key.Split("+"c).All(Function(k) Not passed.ContainsKey(k) OrElse Normal(Cell(r, k)).Replace(ChrW(0), "") = part(k))
         If key IsNot Nothing AndAlso passed.ContainsKey(key) AndAlso Not byFilter Then Return Normal(Cell(r, key)) = Normal(passed(key))
         Dim any = False
         For Each kv In passed

@@ -385,21 +385,30 @@ Public Class Jobs11_CalcReportsTests
 
     ' 11.4 0409664 opening balances: the balances form for a month with none yet (as «Заполнить остатки на начало
     ' отчётного периода» of the 0409664 forms opens it), «Добавить» a currency's balance; it is saved for that month
-    ' and listed.
+    ' and listed. A second currency added, then «Изменить» on it and «Удалить» on the first: only the row chosen changes
+    ' or goes.
     <Fact>
     Public Sub F664OpeningBalances_AddsTheCurrencysBalanceForTheMonth()
         Dim listed = -1
         Dim main = MainWindow()
-        Using answers = New ModalAnswers().
-            Answer(Of FrmTuner664)(
+        Dim entered = {"756", "2500", "826", "300", Nothing, "350"}, n = 0
+        Dim choose = Sub(kval As String) FrmTuner664.FGrid.CurrentRowIndex = Enumerable.Range(0, Count_664_TUNER).Single(Function(i) FrmTuner664.FGrid.Item(i, 0).ToString().Trim() = kval)
+        Using answers = New ModalAnswers() With {.Yes = True}
+            answers.Answer(Of FrmTuner664)(
                 Sub(f)
                     f.btnAdd.PerformClick()
                     listed = Count_664_TUNER
+                    f.btnAdd.PerformClick()
+                    choose("826")
+                    f.btnEdit.PerformClick()
+                    choose("756")
+                    f.btnDel.PerformClick()
                 End Sub).
             Answer(Of FrmTuner664D)(
                 Sub(f)
-                    f.tbKVAL.Text = "756"
-                    f.tbREST.Text = "2500"
+                    If entered(n) IsNot Nothing Then f.tbKVAL.Text = entered(n)
+                    f.tbREST.Text = entered(n + 1)
+                    n += 2
                     f.btnSave.PerformClick()
                 End Sub)
             Try
@@ -411,11 +420,11 @@ Public Class Jobs11_CalcReportsTests
             Finally
                 CloseMainWindow()
             End Try
-            Assert.True(answers.Texts.Count = 1 AndAlso answers.Texts(0).Contains("Информация добавлена в базу данных"), String.Join(" | ", answers.Texts))
+            Assert.True(answers.Texts.Count = 5 AndAlso answers.Texts(0).Contains("Информация добавлена в базу данных") AndAlso answers.Texts(2).Contains("Изменения внесены в базу данных") AndAlso
+                        answers.Texts(4).Contains("Изменения внесены в базу данных"), String.Join(" | ", answers.Texts))
         End Using
-        Dim saved = Rows(db.ConnectionString(), "F664_TUNER_SELECT", "@YEAR", "2019", "@MONTH", "03").Rows.Cast(Of DataRow)().Where(Function(r) CStr(r("KVAL")) = "756").ToList()
-        Assert.Single(saved)
-        Assert.Equal(2500D, Convert.ToDecimal(saved(0)("REST_BEGIN")))
+        Dim saved = Rows(db.ConnectionString(), "F664_TUNER_SELECT", "@YEAR", "2019", "@MONTH", "03").Rows.Cast(Of DataRow)().Where(Function(r) CStr(r("KVAL")) = "756" OrElse CStr(r("KVAL")) = "826").ToList()
+        Assert.Equal({"826 350"}, saved.Select(Function(r) CStr(r("KVAL")) & " " & Convert.ToDecimal(r("REST_BEGIN")).ToString("0")))
         Assert.Equal(1, listed)
     End Sub
 
