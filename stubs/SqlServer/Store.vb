@@ -1807,13 +1807,11 @@ Public Class SqlStore
     ''' (SUM_*) are the database's own figures and stay NULL.</summary>
     Private Function SaldoList(args As List(Of SqlArg)) As CallResult
         Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
-        Dim uk As Table = Nothing, marks As Table = Nothing, clients As Table = Nothing
+        Dim uk As Table = Nothing, clients As Table = Nothing
         If Not tables.TryGetValue("PS", uk) Then uk = New Table()
-        If Not tables.TryGetValue("TUNER_REPORTS", marks) Then marks = New Table()
         tables.TryGetValue("RESIDENTS", clients)
         Dim bank = Normal(passed("BANK_ID"))
-        Dim marked = marks.Rows.Where(Function(m) Normal(Cell(m, "REPORT_NAME")) = "PS_SALDO" AndAlso Normal(Cell(m, "BANK_ID")) = bank AndAlso
-                                          (Not passed.ContainsKey("UID") OrElse Normal(Cell(m, "UID")) = Normal(passed("UID")))).Select(Function(m) Normal(Cell(m, "RESIDENT_ID"))).ToList()
+        Dim marked = MarkedClients("PS_SALDO", passed)
         Dim res As New CallResult()
         Dim rs As New ResultSet()
         rs.Columns.AddRange(procs("PS_LIST_SALDO").Sets(0))
@@ -1824,6 +1822,15 @@ Public Class SqlStore
         Next
         res.Sets.Add(rs)
         Return res
+    End Function
+
+    ''' <summary>The clients (RESIDENT_ID) the user (@UID, none: any) marked in TUNER_REPORTS for the bank's report, as its
+    ''' form saves them (PS_SALDO; RESIDENTS_SELECT_OTCHET's @REPORT_NAME).</summary>
+    Private Function MarkedClients(report As String, passed As Dictionary(Of String, Object)) As List(Of String)
+        Dim marks As Table = Nothing
+        If Not tables.TryGetValue("TUNER_REPORTS", marks) Then Return New List(Of String)
+        Return marks.Rows.Where(Function(m) Normal(Cell(m, "REPORT_NAME")) = Normal(report) AndAlso Normal(Cell(m, "BANK_ID")) = Normal(passed("BANK_ID")) AndAlso
+                                    (Not passed.ContainsKey("UID") OrElse Normal(Cell(m, "UID")) = Normal(passed("UID")))).Select(Function(m) Normal(Cell(m, "RESIDENT_ID"))).ToList()
     End Function
 
     ''' <summary>*_LOG_USERS_SELECT (the journals of letters and notices made): the users who made the bank's records of the
@@ -2229,6 +2236,14 @@ Public Class SqlStore
                 Dim kept = New HashSet(Of String)(If(tables.TryGetValue("RESIDENTS_GROUPS", members), members.Rows, New List(Of Dictionary(Of String, Object))).
                     Where(Function(m) Normal(Cell(m, by)) = v).Select(Function(m) Normal(Cell(m, listed))))
                 rules.Add(Function(r) kept.Contains(Normal(Cell(r, listed))))
+            End If
+        End If
+        ' RESIDENTS_SELECT_OTCHET (11.16) lists the clients the user marked for its @REPORT_NAME.
+        If name = "RESIDENTS_SELECT_OTCHET" Then
+            Dim report = take("REPORT_NAME")
+            If report IsNot Nothing Then
+                Dim marked = MarkedClients(report, passed)
+                rules.Add(Function(r) marked.Contains(Normal(Cell(r, "RESIDENT_ID"))))
             End If
         End If
         Dim has = Function(r As Dictionary(Of String, Object), c As String) Not TypeOf Cell(r, c) Is DBNull AndAlso TdsType.ToText(Cell(r, c)).Trim() <> "" AndAlso Normal(Cell(r, c)) <> "0"

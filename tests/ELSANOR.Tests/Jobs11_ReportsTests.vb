@@ -97,19 +97,21 @@ Public Class Jobs11_ReportsTests
         Return DirectCast(form.GetType().GetField("_" & name, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.IgnoreCase).GetValue(form), T)
     End Function
 
-    ' 11.16 List of clients: the checked clients are saved as the selection and listed in the report.
+    ' 11.16 List of clients: the checked clients are saved as the selection and listed in the report, the others not.
     <Fact>
     Public Sub ListOfClients_ShowsTheClientsInTheReport()
         SavedClient("ООО «Отчётный»", "7701000016")
+        SavedClient("ООО «Неотмеченный»", "7701001116")
         Dim form As New FrmOTCHET_RESIDENTS()
         Dim text = Run(form, Sub()
                       Dim list = Field(Of CheckedListBox)(form, "chkListResidents")
                       For i = 0 To list.Items.Count - 1
-                          list.SetItemChecked(i, True)
+                          list.SetItemChecked(i, CStr(list.Items(i)) <> "ООО «Неотмеченный»")
                       Next
                   End Sub, "btnPrint_Click")
         Assert.Contains("RESIDENTS_SELECT_OTCHET", text)
         Assert.Contains("7701000016", text)
+        Assert.DoesNotContain("7701001116", text)
     End Sub
 
     ' 11.29 Declarations registered by customs: the DT of the bank reach the report.
