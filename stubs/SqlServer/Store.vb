@@ -2247,6 +2247,9 @@ Public Class SqlStore
             End If
         End If
         Dim has = Function(r As Dictionary(Of String, Object), c As String) Not TypeOf Cell(r, c) Is DBNull AndAlso TdsType.ToText(Cell(r, c)).Trim() <> "" AndAlso Normal(Cell(r, c)) <> "0"
+        ' The payment reports' @FLAG_PS (11.19): 1 the payments with a UK, 2 those without, as @FLAG_UK 1 / 0; 0 all.
+        Dim byUk = take("FLAG_PS")
+        If byUk = "1" OrElse byUk = "2" Then passed("FLAG_UK") = If(byUk = "1", 1, 0)
         For Each f In {"BLOCK_STATUS:BLOCK", "FLAG_DOGOVOR:DOG_ID", "FLAG_UK:PS_ID", "FLAG_SPD:SPR_ID", "FLAG_KOR:KOR", "FLAG_STATUS:D_CLOSE"}
             Dim column = f.Split(":"c)(1), v = take(f.Split(":"c)(0))
             If v Is Nothing Then Continue For

@@ -390,15 +390,28 @@ Public Class Jobs11_ReportsTests
     End Sub
 
     ' 11.19 List of payments: the client's payments reach the report; no sort is offered (11.20's list keeps it).
+    ' «Платежи без УК» lists those under no UK, «Платежи по УК» those under one.
     <Fact>
     Public Sub ListOfPayments_ShowsThePayments()
         Dim client = SavedClient("ООО «Плательщик»")
-        ' The payment as its card (FrmOplataD) saves it.
+        Dim uk = Insert("UK_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@NAMEB_OFORM", "АО «Банк»", "@D_PS", #2/1/2024#, "@N_PS", "24020119/1000/0000/1/1")
+        ' The payments as their card (FrmOplataD) saves them, the second under the UK.
         Insert("OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@NPP", 1, "@DIRECTION", 1, "@KODOP", "11100", "@VALP", "840", "@SUMP", 50D,
                "@D_PLAT", #3/4/2024#, "@N_PLAT", "ПП-9911", "@D_REFER", #3/4/2024#, "@N_REFER", "REF-9911", "@PRIZ_138", "2")
+        Insert("OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@PS_ID", uk, "@NPP", 2, "@DIRECTION", 1, "@KODOP", "11100", "@VALP", "840", "@SUMP", 60D,
+               "@D_PLAT", #3/5/2024#, "@N_PLAT", "ПП-9912", "@D_REFER", #3/5/2024#, "@N_REFER", "REF-9912", "@PRIZ_138", "2")
         Dim form As New FrmOTCHET_OPLATA()
         Dim text = Run(form, Sub() Assert.False(form.BtnSort.Visible), "btnPrint_Click") ' its report takes no sort
         Assert.Contains("REF-9911", text)
+        Assert.Contains("REF-9912", text)
+        Dim withoutUk As New FrmOTCHET_OPLATA()
+        text = Run(withoutUk, Sub() withoutUk.RadioBtnNoPS.Checked = True, "btnPrint_Click")
+        Assert.Contains("REF-9911", text)
+        Assert.DoesNotContain("REF-9912", text)
+        Dim withUk As New FrmOTCHET_OPLATA()
+        text = Run(withUk, Sub() withUk.RadiobtnPS.Checked = True, "btnPrint_Click")
+        Assert.DoesNotContain("REF-9911", text)
+        Assert.Contains("REF-9912", text)
     End Sub
 
     ' 11.20 List of payments (additional form): the report is given the payments with the user's sort.
