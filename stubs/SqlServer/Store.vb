@@ -290,7 +290,8 @@ Public Class SqlStore
                     For Each kv In passed
                         If Not IsStatus(kv.Key) Then current(kv.Key) = Typed(kv.Key, kv.Value)
                     Next
-                    If key IsNot Nothing AndAlso key.Contains("+") Then key = key.Split("+"c)(0)
+                    ' A key of parts hands out its first part; led by the bank (a bank's month), the caller gives it whole.
+                    If key IsNot Nothing AndAlso key.Contains("+") Then key = If(key.StartsWith("BANK_ID+"), Nothing, key.Split("+"c)(0))
                     If key IsNot Nothing Then
                         Dim max = 0L
                         For Each r In t.Rows
@@ -523,8 +524,10 @@ Public Class SqlStore
     Private Shared Function IsKeyRow(r As Dictionary(Of String, Object), passed As Dictionary(Of String, Object), key As String) As Boolean
         ' A key passed as NULL (delete by the journal's filter): the other keys filter, a NULL one skipping its condition.
         Dim byFilter = key IsNot Nothing AndAlso passed.ContainsKey(key) AndAlso TypeOf passed(key) Is DBNull
-        ' A key of parts (a contract's DOG_ID+DOG_NPP): the row of every part passed, all versions when only the first is.
-        If key IsNot Nothing AndAlso key.Contains("+") AndAlso passed.ContainsKey(key.Split("+"c)(0)) Then Return key.Split("+"c).All(Function(k) Not passed.ContainsKey(k) OrElse Normal(Cell(r, k)) = Normal(passed(k)))
+        ' A key of parts (a contract's DOG_ID+DOG_NPP): the row of every part passed, all versions when only the first is; a
+        ' part passed also as <part>_ORIGINAL (a change of the part itself) by that; NULL and '' the same.
+        Dim part = Function(k As String) Normal(If(passed.ContainsKey(k & "_ORIGINAL"), passed(k & "_ORIGINAL"), passed(k))).Replace(ChrW(0), "")
+        If key IsNot Nothing AndAlso key.Contains("+") AndAlso passed.ContainsKey(key.Split("+"c)(0)) Then Return key.Split("+"c).All(Function(k) Not passed.ContainsKey(k) OrElse Normal(Cell(r, k)).Replace(ChrW(0), "") = part(k))
         If key IsNot Nothing AndAlso passed.ContainsKey(key) AndAlso Not byFilter Then Return Normal(Cell(r, key)) = Normal(passed(key))
         Dim any = False
         For Each kv In passed
@@ -1820,13 +1823,11 @@ Public Class SqlStore
     ''' its Settlement sums at @D_CALC.</summary>
     Private Function SaldoList(args As List(Of SqlArg)) As CallResult
         Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
-        Dim uk As Table = Nothing, marks As Table = Nothing, clients As Table = Nothing
+        Dim uk As Table = Nothing, clients As Table = Nothing
         If Not tables.TryGetValue("PS", uk) Then uk = New Table()
-        If Not tables.TryGetValue("TUNER_REPORTS", marks) Then marks = New Table()
         tables.TryGetValue("RESIDENTS", clients)
         Dim bank = Normal(passed("BANK_ID"))
-        Dim marked = marks.Rows.Where(Function(m) Normal(Cell(m, "REPORT_NAME")) = "PS_SALDO" AndAlso Normal(Cell(m, "BANK_ID")) = bank AndAlso
-                                          (Not passed.ContainsKey("UID") OrElse Normal(Cell(m, "UID")) = Normal(passed("UID")))).Select(Function(m) Normal(Cell(m, "RESIDENT_ID"))).ToList()
+        Dim marked = MarkedClients("PS_SALDO", passed)
         Dim res As New CallResult()
         Dim rs As New ResultSet()
         rs.Columns.AddRange(procs("PS_LIST_SALDO").Sets(0))
@@ -2004,6 +2005,15 @@ Public Class SqlStore
         Dim narrow = Filtered(name, Function(r) True, passed)
         Dim joined = passed.Where(Function(kv) kv.Key.EndsWith("_ID") AndAlso Not t.Columns.Contains(kv.Key, StringComparer.OrdinalIgnoreCase) AndAlso Normal(kv.Value) <> ChrW(0) AndAlso Normal(kv.Value) <> "0").ToList()
         Return t.Rows.Where(Function(r) Matches(r, passed, t) AndAlso narrow(r) AndAlso joined.All(Function(kv) Normal(Value(r, kv.Key)) = Normal(kv.Value))).ToList()
+    End Function
+
+    ''' <summary>The clients (RESIDENT_ID) the user (@UID, none: any) marked in TUNER_REPORTS for the bank's report, as its
+    ''' form saves them (PS_SALDO; RESIDENTS_SELECT_OTCHET's @REPORT_NAME).</summary>
+    Private Function MarkedClients(report As String, passed As Dictionary(Of String, Object)) As List(Of String)
+        Dim marks As Table = Nothing
+        If Not tables.TryGetValue("TUNER_REPORTS", marks) Then Return New List(Of String)
+        Return marks.Rows.Where(Function(m) Normal(Cell(m, "REPORT_NAME")) = Normal(report) AndAlso Normal(Cell(m, "BANK_ID")) = Normal(passed("BANK_ID")) AndAlso
+                                    (Not passed.ContainsKey("UID") OrElse Normal(Cell(m, "UID")) = Normal(passed("UID")))).Select(Function(m) Normal(Cell(m, "RESIDENT_ID"))).ToList()
     End Function
 
     ''' <summary>*_LOG_USERS_SELECT (the journals of letters and notices made): the users who made the bank's records of the
@@ -2427,7 +2437,18 @@ Public Class SqlStore
                 rules.Add(Function(r) kept.Contains(Normal(Cell(r, listed))))
             End If
         End If
+        ' RESIDENTS_SELECT_OTCHET (11.16) lists the clients the user marked for its @REPORT_NAME.
+        If name = "RESIDENTS_SELECT_OTCHET" Then
+            Dim report = take("REPORT_NAME")
+            If report IsNot Nothing Then
+                Dim marked = MarkedClients(report, passed)
+                rules.Add(Function(r) marked.Contains(Normal(Cell(r, "RESIDENT_ID"))))
+            End If
+        End If
         Dim has = Function(r As Dictionary(Of String, Object), c As String) Not TypeOf Cell(r, c) Is DBNull AndAlso TdsType.ToText(Cell(r, c)).Trim() <> "" AndAlso Normal(Cell(r, c)) <> "0"
+        ' The payment reports' @FLAG_PS (11.19): 1 the payments with a UK, 2 those without, as @FLAG_UK 1 / 0; 0 all.
+        Dim byUk = take("FLAG_PS")
+        If byUk = "1" OrElse byUk = "2" Then passed("FLAG_UK") = If(byUk = "1", 1, 0)
         For Each f In {"BLOCK_STATUS:BLOCK", "FLAG_DOGOVOR:DOG_ID", "FLAG_UK:PS_ID", "FLAG_SPD:SPR_ID", "FLAG_KOR:KOR", "FLAG_STATUS:D_CLOSE"}
             Dim column = f.Split(":"c)(1), v = take(f.Split(":"c)(0))
             If v Is Nothing Then Continue For
@@ -3263,7 +3284,8 @@ Public Class SqlStore
     ''' of the version @DOG_NPP (0 or none: all), @TYPE 1 those written off to a UK, 2 the others (none: all, so _ALL). UK_OPLATA_SELECT: a UK's payments,
     ''' OPLATA rows (OPLATA_TYPE 0) and those of its VBK, OPLATA_VBK rows (OPLATA_TYPE 1, OPL_ID their OPL_VBK_ID); CRP_VBK_OPLATA_138
     ''' (a credit VBK's operations) the same, those up to @D_CALC, by date. UK_PD_SELECT: a UK's PD so, SPR_CONFIRM rows (PD_TYPE 0)
-    ''' and SPR_CONFIRM_VBK rows (PD_TYPE 1, PD_ID their PD_VBK_ID), each of its subsection of section III.</summary>
+    ''' and SPR_CONFIRM_VBK rows (PD_TYPE 1, PD_ID their PD_VBK_ID), each of its subsection of section III; a credit UK's
+    ''' by the credit card's codes (5, 3).</summary>
     Private Function PaymentsOf(name As String, args As List(Of SqlArg)) As CallResult
         Dim passed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
         For Each a In args
@@ -3275,12 +3297,16 @@ Public Class SqlStore
         Dim pds = name = "UK_PD_SELECT"
         Dim own = If(pds, "SPR_CONFIRM", "OPLATA"), vbk = If(pds, "SPR_CONFIRM_VBK", "OPLATA_VBK")
         Dim kind = If(pds, "PD_TYPE", "OPLATA_TYPE"), id = If(pds, "PD_ID", "OPL_ID"), vbkId = If(pds, "PD_VBK_ID", "OPL_VBK_ID")
+        ' A credit UK's card knows its PD by codes of its own: 5 the bank's, 3 those of a transferred VBK.
+        Dim uk = rowsOf("PS").FirstOrDefault(Function(x) Normal(Cell(x, "PS_ID")) = arg("PS_ID"))
+        Dim ownKind = 0, vbkKind = 1
+        If pds AndAlso uk IsNot Nothing AndAlso Normal(Value(uk, "IS_CONTRACT")) = "0" Then ownKind = 5 : vbkKind = 3
         If name <> "DOGOVOR_SELECT_LIST_OPLATA" Then
             For Each r In rowsOf(own).Where(Function(x) Normal(Cell(x, "PS_ID")) = arg("PS_ID"))
-                found.Add(Tuple.Create(0, r))
+                found.Add(Tuple.Create(ownKind, r))
             Next
             For Each r In rowsOf(vbk).Where(Function(x) Normal(Cell(x, "PS_ID")) = arg("PS_ID"))
-                found.Add(Tuple.Create(1, r))
+                found.Add(Tuple.Create(vbkKind, r))
             Next
         Else
             Dim uks = rowsOf("PS").Where(Function(x) Normal(Cell(x, "DOG_ID")) = arg("DOG_ID")).Select(Function(x) Normal(Cell(x, "PS_ID"))).ToList()
@@ -3305,7 +3331,7 @@ Public Class SqlStore
         rs.Columns.AddRange(cols)
         For Each f In found
             rs.Rows.Add(cols.Select(Function(c) If(c.Equals(kind, StringComparison.OrdinalIgnoreCase), CObj(f.Item1),
-                                               If(f.Item1 = 1 AndAlso c.Equals(id, StringComparison.OrdinalIgnoreCase), Cell(f.Item2, vbkId),
+                                               If(f.Item1 = vbkKind AndAlso c.Equals(id, StringComparison.OrdinalIgnoreCase), Cell(f.Item2, vbkId),
                                                If(TypeOf Cell(f.Item2, c) Is DBNull, Computed(c, f.Item2), Cell(f.Item2, c))))).ToArray())
         Next
         ' A PD's subsection of section III as its card keeps it ('2' III.II; '1' or, from a card that does not ask, none: III.I).
