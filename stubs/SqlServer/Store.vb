@@ -423,7 +423,7 @@ Public Class SqlStore
 
     ''' <summary>A column the selecting procedures compute, not stored: the days left to D_END (KOL_DAY, 0 without
     ''' one), the user's mark PR_SELECT (1 for a UK marked for a report in TUNER_REPORTS) or MARK, SELECT_FLAG (False, none ticked), the sum of a PD or payment distributed (SUMK_RASP, onto
-    ''' refunds SUMK_RASP_VOZV, both SUMK_RASP_ALL) and left (SUMK_OSTATOK), whether a contract is free for a new UK (PR_READY_SELECT) and its last addendum (PR_LAST), a foreign account's last FNS query (ES_D_CREATE, FNS_REPLY_TYPE); any other as Joined answers it.</summary>
+    ''' refunds SUMK_RASP_VOZV, both SUMK_RASP_ALL) and left (SUMK_OSTATOK), whether a contract is free for a new UK (PR_READY_SELECT) and its last addendum (PR_LAST), a foreign account's last FNS query (ES_D_CREATE, FNS_REPLY_TYPE), a notice journal's row its maker, actions and payment; any other as Joined answers it.</summary>
     Private Function Computed(column As String, r As Dictionary(Of String, Object)) As Object
         Select Case column.ToUpperInvariant()
             Case "SUMK_RASP", "SUMK_RASP_PD"
@@ -451,6 +451,16 @@ Public Class SqlStore
                 Return If(tables.TryGetValue("DOGOVOR", dogovor) AndAlso dogovor.Rows.Any(Function(x) Normal(Cell(x, "DOG_ID")) = Normal(Cell(r, "DOG_ID")) AndAlso Amount(Cell(x, "DOG_NPP")) > Amount(Cell(r, "DOG_NPP"))), 0, 1)
             Case "MARK", "SELECT_FLAG"
                 Return False
+            Case "UID_NAME", "TYPE_DOING", "NPP", "D_REFER", "N_REFER"
+                ' A row of the journals of letters and notices made (UVED_*_LOG, by UVED_ID): the maker's name (UID in USERS),
+                ' the actions done as the generator's boxes name them (PRINT_FLAG, FILE_FLAG), the payment's number, date and
+                ' reference (OPL_ID in OPLATA).
+                If r.ContainsKey("UVED_ID") Then
+                    If column.ToUpperInvariant() = "UID_NAME" Then Return Lookup("USERS", "UID", Cell(r, "UID"), "NAME")
+                    If column.ToUpperInvariant() <> "TYPE_DOING" Then Return Lookup("OPLATA", "OPL_ID", Cell(r, "OPL_ID"), column)
+                    Dim done = {If(Normal(Cell(r, "PRINT_FLAG")) = "1", "Печать на принтер", ""), If(Normal(Cell(r, "FILE_FLAG")) = "1", "Запись в файл", "")}.Where(Function(x) x <> "")
+                    Return If(done.Any(), CObj(String.Join(", ", done)), DBNull.Value)
+                End If
             Case "ES_D_CREATE", "FNS_REPLY_TYPE"
                 ' A foreign account's last query to the FNS (PR211 of its SCHET_ID): when it was made and the reply to it.
                 Dim queries As Table = Nothing
@@ -2198,7 +2208,7 @@ Public Class SqlStore
     ''' name; PS_SELECT_FOR_PEREOF (16.2) leaves out the UK that already hold a change (UK_MOD) of @D_PS_MOD on the basis
     ''' @PRIZ_PEREOF (the change about to be made, no columns of the UK), or of any basis from @FILTR_D_BEG to @FILTR_D_END.</summary>
     Private Function Filtered(name As String, narrow As Func(Of Dictionary(Of String, Object), Boolean), passed As Dictionary(Of String, Object)) As Func(Of Dictionary(Of String, Object), Boolean)
-        If Not name.Contains("SELECT") Then Return narrow
+        If Not name.Contains("SELECT") AndAlso Not name.StartsWith("FIND_") AndAlso Not name.StartsWith("CRP_WARNING_173_19_1_") Then Return narrow
         Dim rules As New List(Of Func(Of Dictionary(Of String, Object), Boolean))
         Dim take = Function(k As String) As String
                        Dim v As Object = Nothing
@@ -2217,10 +2227,11 @@ Public Class SqlStore
                 Select(Function(m) Normal(Cell(m, "PS_ID"))))
             rules.Add(Function(r) Not done.Contains(Normal(Cell(r, "PS_ID"))))
         End If
-        ' RESIDENTS_SELECT @GROUP_ID (the main window's «Группа») the group's members (-1, the standard group: all),
+        ' RESIDENTS_SELECT @GROUP_ID (the main window's «Группа») the group's members (-1, the standard group: all), so the
+        ' search's FIND_* (clients, contracts, UK, PD, payments) the rows of its members (by RESIDENT_ID; NULL: all),
         ' RESIDENTS_GROUP_SELECT_BY_RESIDENT_ID (the client card's groups) the groups of @RESIDENT_ID: by RESIDENTS_GROUPS.
-        If name = "RESIDENTS_SELECT" OrElse name = "RESIDENTS_GROUP_SELECT_BY_RESIDENT_ID" Then
-            Dim by = If(name = "RESIDENTS_SELECT", "GROUP_ID", "RESIDENT_ID"), listed = If(name = "RESIDENTS_SELECT", "RESIDENT_ID", "GROUP_ID")
+        If name = "RESIDENTS_SELECT" OrElse name.StartsWith("FIND_") OrElse name = "RESIDENTS_GROUP_SELECT_BY_RESIDENT_ID" Then
+            Dim by = If(name.EndsWith("_BY_RESIDENT_ID"), "RESIDENT_ID", "GROUP_ID"), listed = If(name.EndsWith("_BY_RESIDENT_ID"), "GROUP_ID", "RESIDENT_ID")
             Dim v = take(by), members As Table = Nothing
             If v IsNot Nothing AndAlso v <> "0" AndAlso v <> "-1" Then
                 Dim kept = New HashSet(Of String)(If(tables.TryGetValue("RESIDENTS_GROUPS", members), members.Rows, New List(Of Dictionary(Of String, Object))).
@@ -2258,6 +2269,9 @@ Public Class SqlStore
             Dim list = take("TYPE")
             If list = "1" OrElse list = "2" Then rules.Add(Function(r) Normal(Cell(r, If(list = "1", "KODOP_FOR_KONTRAKT", "KODOP_FOR_KREDIT"))) <> "0")
         End If
+        ' The 173-FZ warnings of art. 19 part 1 para. 2 (advances for imports) are of contracts' UK, para. 3 (a loan's
+        ' principal, _OSN, and interest, _PROC) of credit agreements'.
+        If name = "CRP_WARNING_173_19_1_2" OrElse name.StartsWith("CRP_WARNING_173_19_1_3") Then rules.Add(Function(r) Normal(Value(r, "IS_CONTRACT")) = If(name.EndsWith("_2"), "1", "0"))
         If name = "UK_SELECT_181" Then
             Dim kind = take("TYPE")
             If kind IsNot Nothing AndAlso kind <> "0" Then rules.Add(Function(r) Normal(Value(r, "IS_CONTRACT")) = If(kind = "2", "0", "1"))
@@ -3114,10 +3128,17 @@ Public Class SqlStore
     End Function
 
     ''' <summary>SPR_CONFIRM_SELECT_SPD / SPR_VAL_OPR_SELECT_SVO list certificates, not their PD / operations: one row per
-    ''' SPR_ID (its first PD's or operation's), none for the rows outside any certificate.</summary>
+    ''' SPR_ID (its first PD's or operation's) with, where asked, the count of its rows (N_ROWS) and their sum in the
+    ''' contract's currency (TOTAL_VALK the rows' VALK, TOTAL_SUMK their SUMK); none for the rows outside any certificate.</summary>
     Private Shared Sub OnePerCertificate(rs As ResultSet)
-        Dim i = rs.Columns.FindIndex(Function(c) c.Equals("SPR_ID", StringComparison.OrdinalIgnoreCase))
+        Dim at = Function(c As String) rs.Columns.FindIndex(Function(x) x.Equals(c, StringComparison.OrdinalIgnoreCase))
+        Dim i = at("SPR_ID")
         If i < 0 Then Return
+        For Each g In rs.Rows.Where(Function(r) Not TypeOf r(i) Is DBNull).GroupBy(Function(r) Normal(r(i))).ToList()
+            If at("N_ROWS") >= 0 Then g.First()(at("N_ROWS")) = g.Count()
+            If at("TOTAL_VALK") >= 0 AndAlso at("VALK") >= 0 Then g.First()(at("TOTAL_VALK")) = g.First()(at("VALK"))
+            If at("TOTAL_SUMK") >= 0 AndAlso at("SUMK") >= 0 Then g.First()(at("TOTAL_SUMK")) = g.Sum(Function(r) Amount(r(at("SUMK"))))
+        Next
         Dim seen As New HashSet(Of String)
         rs.Rows.RemoveAll(Function(r) TypeOf r(i) Is DBNull OrElse Not seen.Add(Normal(r(i))))
     End Sub

@@ -28,13 +28,18 @@ Public Class Jobs01_04MoreTests
         Run(main, "toolActions_ItemClicked", main.toolActions, New ToolStripItemClickedEventArgs(button))
     End Sub
 
-    ' 1.3 Файл → Поиск документов: a search without criteria is refused; a client found by its INN alone is opened in
-    ' the clients' register.
+    ' 1.3 Файл → Поиск документов: a search without criteria is refused; a group of one client («Группа Клиентов» alone)
+    ' finds that client only; a client found by its INN alone is opened in the clients' register.
     <Fact>
     Public Sub GlobalSearch_FindsAClientByInnAndOpensIt()
         Dim inn = "78" & New Random().Next(10000000, 99999999)
         Dim found = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@TYPE", "U", "@NAMER", "ООО «Найденный»", "@INN", inn)
         Client("ООО «Другой»")
+        ' The group and its member as the group editor (FrmEDIT_GROUP) saves them.
+        Dim group = Insert(db.ConnectionString(), "RESIDENTS_GROUP_INSERT", "@GROUP_ID", "@UID", BCCAS.Current.User.UID, "@GROUP_NAME", "Найденные " & inn,
+                           "@GROUP_DESCRIPTION", DBNull.Value, "@GROUP_PUBLIC", 1, "@GROUP_CONTROL", 0, "@GROUP_RESIDENTS", 0)
+        Rows(db.ConnectionString(), "RESIDENTS_GROUPS_INSERT", "@GROUP_ID", group, "@RESIDENT_ID", found)
+        Dim byGroup As Integer() = Nothing
         Dim main = MainWindow()
         Try
             ShowMain(main)
@@ -46,11 +51,16 @@ Public Class Jobs01_04MoreTests
                 search.cmbGroups.SelectedIndex = -1
                 search.btnFindResident.PerformClick()
                 Assert.Contains(answers.Texts, Function(t) t.Contains("Задайте критерии отбора для поиска информации."))
+                search.cmbGroups.SelectedValue = group
+                search.btnFindResident.PerformClick()
+                byGroup = search.GridResidents.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("RESIDENT_ID").Value)).ToArray()
+                search.cmbGroups.SelectedValue = -1
                 search.tbINN.Text = inn
                 search.btnFindResident.PerformClick()
                 Assert.Equal({found}, search.GridResidents.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("RESIDENT_ID").Value)).ToArray())
                 search.Close()
             End Using
+            Assert.Equal({found}, byGroup)
             Assert.True(main.IsMdiFormOpen(MDI.MDIForm.Residents))
             Assert.Equal(found, MDI.CurrentID.RESIDENT_ID)
         Finally

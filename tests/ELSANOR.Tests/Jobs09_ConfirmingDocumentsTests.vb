@@ -30,7 +30,7 @@ Public Class Jobs09_ConfirmingDocumentsTests
     End Sub
 
     <Fact>
-    Public Sub BrowseCertificates_ListsCertificatesAndTheDocumentsOfTheCurrentOne() ' 9.2, 9.4, 9.7 (one row per certificate)
+    Public Sub BrowseCertificates_ListsCertificatesAndTheDocumentsOfTheCurrentOne() ' 9.2, 9.4, 9.7 (one row per certificate, its count of PD and their sum)
         Using jobs As New DocumentJobs(db)
             Dim ps = jobs.RegisterUK()
             Dim a = jobs.AddDocument(ps, "ГТД-5", "10")
@@ -68,6 +68,9 @@ Public Class Jobs09_ConfirmingDocumentsTests
             End Using
             DocumentJobs.Handler(frm, "SPDContextMenuFilter_ItemClicked", frm.SPDContextMenuFilter, New ToolStripItemClickedEventArgs(frm.menuFilterAll))
             Assert.Equal({spd}, Listed(frm.GridSPD, "SPR_ID"))
+            ' «Количество строк» and the total in the contract's currency: 10 + 5 USD.
+            Dim shown = CType(frm.GridSPD, DataGridView).Rows(0).Cells
+            Assert.Equal(Tuple.Create(2, "840", 15D), Tuple.Create(CInt(shown("N_ROWS").Value), CStr(shown("TOTAL_VALK").Value).Trim(), CDec(shown("TOTAL_SUMK").Value)))
             Assert.Equal(2, jobs.Rows("SPR_CONFIRM_SELECT_PD_181I", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Count(Function(r) Not IsDBNull(r("SPR_ID")) AndAlso CInt(r("SPR_ID")) = spd))
 
             ' A document taken out of its certificate (9.7) is no certificate of the list; the list reloads.

@@ -103,11 +103,16 @@ Public Class Jobs12_MoreTests
     End Sub
 
     ' 12.2 Предупреждение нарушений → 173-ФЗ ст. 19 ч. 1: «Найти» lists the chosen client's UK and «Печать» hands the
-    ' warning report of item 1 with those rows to the viewer.
+    ' warning report of item 1 with those rows to the viewer. With all four norms ticked, items 2 (a contract's UK) and
+    ' 3 (a credit agreement's UK: principal and interest) list their UK too, with no blank lines; their reports likewise.
     <Fact>
     Public Sub Warning173_ShowsTheClientsUkInTheReport()
         Dim name = "ООО «Ожидание " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
-        NewClientWithUk(name, "12020001/1481/0000/2/1")
+        Dim ids = NewClientWithUk(name, "12020001/1481/0000/2/1")
+        ' A credit agreement's UK of the client, as the credit UK card (FrmUK_Credit) adds it.
+        Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", ids(0), "@NAMEB_OFORM", "АО «Банк»", "@D_PS", New Date(2026, 2, 2), "@N_PS", "12020002/1481/0000/6/1", "@NAMER", name)
+        Dim first As Object = Nothing, last As Object = Nothing
+        Dim firstRows As List(Of String) = Nothing, lastRows As List(Of String) = Nothing, listed As List(Of String) = Nothing
         Dim main = MainWindow()
         Try
             Using answers = New ModalAnswers().Answer(Of FrmWARN_173_19_1)(
@@ -119,11 +124,24 @@ Public Class Jobs12_MoreTests
                     f.chk173_1_3_PROC.Checked = False
                     f.btnFilter.PerformClick()
                     f.btnPrint.PerformClick()
+                    first = Jobs12_ToDoTests.ShownReport().ReportSource
+                    firstRows = ReportRows().Select(Function(r) CStr(r("N_PS"))).ToList()
+                    f.chk173_1_2.Checked = True
+                    f.chk173_1_3_OSN.Checked = True
+                    f.chk173_1_3_PROC.Checked = True
+                    f.btnFilter.PerformClick()
+                    listed = f.grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) If(r.Cells("N_PS").Value, "").ToString().Trim()).OrderBy(Function(x) x).ToList()
+                    f.btnPrint.PerformClick()
+                    last = Jobs12_ToDoTests.ShownReport().ReportSource
+                    lastRows = ReportRows().Select(Function(r) CStr(r("N_PS"))).ToList()
                 End Sub)
                 Run(main, "mnuWarn_173_19_1_Click")
             End Using
-            Assert.IsType(Of WARN_173_19_1_1)(Jobs12_ToDoTests.ShownReport().ReportSource)
-            Assert.Contains(ReportRows(), Function(r) CStr(r("N_PS")) = "12020001/1481/0000/2/1")
+            Assert.IsType(Of WARN_173_19_1_1)(first)
+            Assert.Contains("12020001/1481/0000/2/1", firstRows)
+            Assert.Equal({"12020001/1481/0000/2/1", "12020001/1481/0000/2/1", "12020002/1481/0000/6/1", "12020002/1481/0000/6/1", "12020002/1481/0000/6/1"}, listed)
+            Assert.IsType(Of WARN_173_19_1_3_PROC)(last)
+            Assert.Equal({"12020002/1481/0000/6/1"}, lastRows)
         Finally
             Jobs12_ToDoTests.CloseViewers()
             CloseMainWindow()

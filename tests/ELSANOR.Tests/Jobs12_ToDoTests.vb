@@ -76,8 +76,8 @@ Public Class Jobs12_ToDoTests
         Assert.IsType(Of OTCHET_RESIDENTS_12MR)(CType(viewer, CrystalDecisions.Windows.Forms.CrystalReportViewer).ReportSource)
     End Sub
 
-    ' 12.23 Журнал формирования уведомлений: the journal lists the generated notices and the user who made them among its
-    ' users; «Удалить все» clears them.
+    ' 12.23 Журнал формирования уведомлений: the journal lists the generated notices (with the actions done, the user who
+    ' made it and the payment's number, date and reference) and the user among its users; «Удалить все» clears them.
     <Fact>
     Public Sub NoticeJournal_ListsAndDeletesAll()
         ' A notice of a client's payment (client and payment as their cards save them), logged as the notice generator
@@ -88,11 +88,13 @@ Public Class Jobs12_ToDoTests
         Rows(db.ConnectionString(), "UVED_RUB_LOG_INSERT", "@RESIDENT_ID", client, "@OPL_ID", payment, "@UID", BCCAS.Current.User.UID,
              "@PRINT_FLAG", 1, "@FILE_FLAG", DBNull.Value, "@FILE_NAME", "uved.doc", "@RC", 0)
         Dim listed = -1
-        Dim users As String() = Nothing
+        Dim users As String() = Nothing, shown As String() = Nothing
         Dim main = MainWindow()
         Using answers = New ModalAnswers().Answer(Of FrmUVED_RUB_LOG)(
             Sub(f)
                 listed = f.GridDoc.RowCount
+                Dim row = f.GridDoc.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("OPL_ID").Value) = payment)
+                shown = {"TYPE_DOING", "UID_NAME", "NPP", "D_REFER", "N_REFER"}.Select(Function(c) row.Cells(c).FormattedValue.ToString().Trim()).ToArray()
                 users = f.cmbUSER.Items.Cast(Of Object).Select(Function(x) x.ToString()).ToArray()
                 f.BtnDelAll.PerformClick()
             End Sub)
@@ -105,6 +107,7 @@ Public Class Jobs12_ToDoTests
             Assert.Contains(answers.Texts, Function(t) t.Contains("Вы действительно хотите удалить все строки"))
         End Using
         Assert.Equal(1, listed)
+        Assert.Equal({"Печать на принтер", "Пользователь", "1", Date.Today.ToString("dd.MM.yyyy"), "ПП-1"}, shown)
         Assert.Equal({"< все >", "Пользователь"}, users)
         Assert.Equal(0, Rows(db.ConnectionString(), "UVED_RUB_LOG_SELECT").Rows.Count)
     End Sub

@@ -1,0 +1,55 @@
+' Session 8 (issue 34): the document search by a client group, through the search window the menu opens.
+
+<Collection("Database")>
+Public Class Jobs_S8_SearchJournalsTests
+    Private ReadOnly db As DatabaseFixture
+
+    Public Sub New(db As DatabaseFixture)
+        Me.db = db
+    End Sub
+
+    ''' <summary>A group of one client, as the group editor (FrmEDIT_GROUP) saves it and its member.</summary>
+    Private Shared Function GroupOf(jobs As DocumentJobs, client As Integer) As Integer
+        Dim group = jobs.Insert("RESIDENTS_GROUP_INSERT", "@GROUP_ID", "@UID", BCCAS.Current.User.UID, "@GROUP_NAME", "Поиск " & Guid.NewGuid().ToString("N").Substring(0, 8),
+                                "@GROUP_DESCRIPTION", DBNull.Value, "@GROUP_PUBLIC", 1, "@GROUP_CONTROL", 0, "@GROUP_RESIDENTS", 0)
+        jobs.Rows("RESIDENTS_GROUPS_INSERT", "@GROUP_ID", group, "@RESIDENT_ID", client)
+        Return group
+    End Function
+
+    ' 1.3 Файл → Поиск документов, «Группа Клиентов» on the tabs of contracts, UK, PD and payments: the group of the
+    ' client finds that client's documents only; the group of a client without documents finds none.
+    <Fact>
+    Public Sub GlobalSearch_FindsTheDocumentsOfTheGroupsMembersOnly()
+        Using jobs As New DocumentJobs(db)
+            Dim ps = jobs.RegisterUK()
+            jobs.AddDocument(ps, "ГТД-Группа", "10")
+            jobs.AddPayment("30")
+            Dim mine = GroupOf(jobs, jobs.ResidentID)
+            Dim theirs = GroupOf(jobs, SavedClient(db.ConnectionString(), "ООО «Без документов»"))
+            Dim found As New List(Of String)
+            Using answers As New ModalAnswers()
+                Run(FFrmMain, "mnuFind_Click")
+                Dim search = FFrmSearch
+                Try
+                    For Each t In {Tuple.Create(search.tabDogovor, search.btnFindDogovor, CType(search.GridDogovor, DataGridView), "DOGOVOR_RESIDENT_ID"),
+                                   Tuple.Create(search.tabUK, search.btnFindPS, CType(search.GridUK, DataGridView), "PS_RESIDENT_ID"),
+                                   Tuple.Create(search.tabPD, search.btnFindPD, CType(search.GridPD, DataGridView), "PD_RESIDENT_ID"),
+                                   Tuple.Create(search.tabOplata, search.btnFindOplata, CType(search.GridOplata, DataGridView), "OPL_RESIDENT_ID")}
+                        For Each group In {mine, theirs}
+                            search.tabGlobalSearch.SelectedTab = t.Item1
+                            search.cmbGroups.SelectedValue = group
+                            t.Item2.PerformClick()
+                            Dim clients = t.Item3.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells(t.Item4).Value)).Distinct()
+                            found.Add(t.Item1.Name & ": " & String.Join(",", clients))
+                        Next
+                    Next
+                Finally
+                    search.Close()
+                End Try
+            End Using
+            Dim own = CStr(jobs.ResidentID)
+            Assert.Equal({"tabDogovor: " & own, "tabDogovor: ", "tabUK: " & own, "tabUK: ", "tabPD: " & own, "tabPD: ", "tabOplata: " & own, "tabOplata: "}, found)
+        End Using
+    End Sub
+
+End Class
