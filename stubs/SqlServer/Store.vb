@@ -120,8 +120,6 @@ Public Class SqlStore
             If name = "XML_VBK_CONTRACT_IMPORT" OrElse name = "XML_VBK_CREDIT_IMPORT" Then Return ImportVbk(args)
             If name = "GTD_INSERT" Then Return GtdInsert(args)
             If name = "U172_INFO_CHECK_COMPLIANCE" Then Return GasPaymentCheck(args)
-            If name = "PS_LIST_SALDO" Then Return SaldoList(args)
-            If name = "PS_LIST_ZADOL" OrElse name.StartsWith("DOGOVOR_LIST_") OrElse name.StartsWith("PS_RPT_PS_") Then Return ReportedRows(name, args)
             If name = "SPR_SELECT_BY_RESIDENT_ID" Then Return CertificatesOf(args)
             If name.EndsWith("_CLEAR") Then Return Cleared(name.Substring(0, name.Length - "_CLEAR".Length), args)
             If name.EndsWith("_DECADE_DELETE") Then Return PeriodCleared(name.Substring(0, name.Length - "_DECADE_DELETE".Length), args)
@@ -1828,31 +1826,9 @@ Public Class SqlStore
         Next
     End Sub
 
-    ''' <summary>PS_LIST_SALDO: the bank's UK of the clients the user marked for the saldo report (TUNER_REPORTS, report
-    ''' PS_SALDO, as its form saves them), of the currency @KVALK when given (NULL: all currencies), with the client's name and
-    ''' its Settlement sums at @D_CALC.</summary>
-    Private Function SaldoList(args As List(Of SqlArg)) As CallResult
-        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
-        Dim uk As Table = Nothing, clients As Table = Nothing
-        If Not tables.TryGetValue("PS", uk) Then uk = New Table()
-        tables.TryGetValue("RESIDENTS", clients)
-        Dim bank = Normal(passed("BANK_ID"))
-        Dim marked = MarkedClients("PS_SALDO", passed)
-        Dim res As New CallResult()
-        Dim rs As New ResultSet()
-        rs.Columns.AddRange(procs("PS_LIST_SALDO").Sets(0))
-        For Each r In uk.Rows.Where(Function(x) (TypeOf Cell(x, "BANK_ID") Is DBNull OrElse Normal(Cell(x, "BANK_ID")) = bank) AndAlso marked.Contains(Normal(Cell(x, "RESIDENT_ID"))) AndAlso
-                                        (Not passed.ContainsKey("KVALK") OrElse TypeOf passed("KVALK") Is DBNull OrElse Normal(Value(x, "KVALK")) = Normal(passed("KVALK"))))
-            Dim client = If(clients Is Nothing, Nothing, clients.Rows.FirstOrDefault(Function(c) Normal(Cell(c, "RESIDENT_ID")) = Normal(Cell(r, "RESIDENT_ID"))))
-            Dim sums = Settlement(r, "PS_ID", If(passed.ContainsKey("D_CALC"), passed("D_CALC"), DBNull.Value), False)
-            rs.Rows.Add(rs.Columns.Select(Function(c) If(sums.ContainsKey(c), sums(c), If(c = "NAMER" AndAlso client IsNot Nothing, Cell(client, c), Value(r, c)))).ToArray())
-        Next
-        res.Sets.Add(rs)
-        Return res
-    End Function
-
     ''' <summary>The list and check reports of issue 35 (CheckReport).</summary>
-    Private Shared ReadOnly CheckReports As String() = {"OTCHET_OPLATA_ADVANCE", "PS_CHECK_F2_R62_G3_DATE", "SPR_CONFIRM_CHECK_SUMK_2", "OTCHET_VIOLATIONS", "STAT_OVK"}
+    Private Shared ReadOnly CheckReports As String() = {"OTCHET_OPLATA_ADVANCE", "PS_CHECK_F2_R62_G3_DATE", "SPR_CONFIRM_CHECK_SUMK_2", "OTCHET_VIOLATIONS", "STAT_OVK",
+        "PS_LIST_SALDO", "PS_LIST_ZADOL", "DOGOVOR_LIST_SALDO", "DOGOVOR_LIST_ZADOL", "PS_RPT_PS_OPEN", "PS_RPT_PS_WORK", "PS_RPT_PS_TO_CLOSE"}
 
     ''' <summary>The list and check reports of issue 35, from the rows kept (ReportRows: the report's filters), each row with the
     ''' columns of its procedures.tsv line as the selecting procedures answer them (stored, else joined).
@@ -1866,7 +1842,16 @@ Public Class SqlStore
     ''' 1 the others (entered by hand); @PR_TO_REPORT 1 those put into a message (ARJ_ID), 2 the others.
     ''' STAT_OVK (11.28): per user (UID, LOGIN, UID_NAME) and register (TABLE_NAME) the records the user entered (KOL: the event
     ''' journal's additions) from @D_BEGIN to @D_END by the time of entry (@BY_DATE_ENTER 1) or by the record's own date (0:
-    ''' D_REFER, D_DOC, D_PS or D_KONTR).</summary>
+    ''' D_REFER, D_DOC, D_PS or D_KONTR).
+    ''' The UK and contract lists, each row with its Settlement sums at @D_CALC (NULL: today), of the bank (rows of no bank:
+    ''' every bank's): PS_LIST_SALDO (11.32) the UK of the clients the user marked for the saldo report (TUNER_REPORTS, report
+    ''' PS_SALDO, as its form saves them), with the client's name; PS_LIST_ZADOL (11.34) the UK of credit agreements, @PR_CLOSE 1 on register (no
+    ''' D_CLOSE), 2 taken off, @FLAG_PEREOF 1 those whose currency changed (PS_IZMEN_ZADOL); DOGOVOR_LIST_SALDO (11.33) /
+    ''' _ZADOL (11.35): the last version of each contract / credit agreement (@NO_PS '*': with no UK on it), @SALDO_VALUE /
+    ''' @ZADOL_VALUE 1 zero, 2 not zero, 3 positive, 4 negative. PS_RPT_PS_OPEN / _TO_CLOSE (11.38): the UK on register at
+    ''' @D_CALC (D_PS by it, no D_CLOSE before it), _TO_CLOSE those whose contract ended (D_END) before it; DAYS_COUNT the days
+    ''' since that end; PS_RPT_PS_WORK the UK with payments (D_REFER) or PD (D_DOC) from @D_CALC_BEG to @D_CALC_END,
+    ''' OPER_COUNT their number.</summary>
     Private Function CheckReport(name As String, args As List(Of SqlArg)) As CallResult
         Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#") AndAlso Not a.IsOutput).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
         Dim take = Function(k As String) As String
@@ -1902,7 +1887,7 @@ Public Class SqlStore
                 Dim recommended = take("PR_USER_ADD"), sent = take("PR_TO_REPORT")
                 rows = ReportRows(name, "VIOLATIONS", passed).Where(Function(r) (recommended Is Nothing OrElse (Normal(Cell(r, "PR_USER_ADD")) = "2" OrElse Normal(Cell(r, "PR_USER_ADD")).StartsWith("РЕКОМЕНДОВАНО")) = (recommended = "2")) AndAlso
                                                                   (sent Is Nothing OrElse (TypeOf Cell(r, "ARJ_ID") Is DBNull) = (sent = "2")))
-            Case Else
+            Case "STAT_OVK"
                 Dim first = TdsType.ToDate(passed("D_BEGIN")).Date, last = TdsType.ToDate(passed("D_END")).Date, log As Table = Nothing
                 If Not tables.TryGetValue("EVENT_LOG", log) Then log = New Table()
                 ' A record's own date: that of its row (found by the ids the journal keeps) in its table.
@@ -1917,6 +1902,36 @@ Public Class SqlStore
                     GroupBy(Function(e) Normal(Cell(e, "UID")) & "|" & Normal(Cell(e, "TABLE_NAME"))).
                     Select(Function(g) New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {{"UID", Cell(g.First(), "UID")}, {"LOGIN", Cell(g.First(), "LOGIN")},
                         {"UID_NAME", Cell(g.First(), "LOGIN_FULL")}, {"TABLE_NAME", Cell(g.First(), "TABLE_NAME")}, {"KOL", g.Count()}})
+            Case Else
+                Dim rowsOf = Function(t As String) If(tables.ContainsKey(t), tables(t).Rows, New List(Of Dictionary(Of String, Object)))
+                Dim day = Function(v As Object) TdsType.ToDate(v).Date
+                Dim marked = If(name = "PS_LIST_SALDO", MarkedClients("PS_SALDO", passed), Nothing)
+                Dim contracts = name.StartsWith("DOGOVOR"), debt = name.EndsWith("ZADOL"), calc = If(take("D_CALC"), CObj(Today)), bank = take("BANK_ID"), closed = take("PR_CLOSE")
+                Dim changed = take("FLAG_PEREOF"), noUk = take("NO_PS"), since = take("D_CALC_BEG"), till = take("D_CALC_END"), wanted = If(take("SALDO_VALUE"), take("ZADOL_VALUE"))
+                Dim ended = Function(x As Dictionary(Of String, Object)) Not TypeOf Value(x, "D_END") Is DBNull AndAlso day(Value(x, "D_END")) < day(calc)
+                Dim open = Function(x As Dictionary(Of String, Object)) (TypeOf Cell(x, "D_PS") Is DBNull OrElse day(Cell(x, "D_PS")) <= day(calc)) AndAlso
+                               (TypeOf Cell(x, "D_CLOSE") Is DBNull OrElse day(Cell(x, "D_CLOSE")) > day(calc)) AndAlso (name <> "PS_RPT_PS_TO_CLOSE" OrElse ended(x))
+                Dim worked = Function(o As Dictionary(Of String, Object))
+                                 Dim d = If(TypeOf Cell(o, "D_REFER") Is DBNull, Cell(o, "D_DOC"), Cell(o, "D_REFER"))
+                                 Return Not TypeOf d Is DBNull AndAlso (since Is Nothing OrElse day(d) >= day(since)) AndAlso (till Is Nothing OrElse day(d) <= day(till))
+                             End Function
+                rows = ReportRows(name, If(contracts, "DOGOVOR", "PS"), passed).Where(Function(x) (Not contracts OrElse Normal(Value(x, "PR_LAST")) = "1") AndAlso
+                    (bank Is Nothing OrElse TypeOf Cell(x, "BANK_ID") Is DBNull OrElse Normal(Cell(x, "BANK_ID")) = bank) AndAlso (marked Is Nothing OrElse marked.Contains(Normal(Cell(x, "RESIDENT_ID")))) AndAlso
+                    ((name.StartsWith("PS_") AndAlso Not debt) OrElse IsCredit(KindOf(x)) = debt) AndAlso ((Not name.EndsWith("_OPEN") AndAlso Not name.EndsWith("_TO_CLOSE")) OrElse open(x)) AndAlso
+                    (closed Is Nothing OrElse name <> "PS_LIST_ZADOL" OrElse TypeOf Cell(x, "D_CLOSE") Is DBNull = (closed = "1")) AndAlso
+                    (changed Is Nothing OrElse rowsOf("PS_IZMEN_ZADOL").Any(Function(z) Normal(Cell(z, "PS_ID")) = Normal(Cell(x, "PS_ID")))) AndAlso
+                    (noUk Is Nothing OrElse Not rowsOf("PS").Any(Function(u) Normal(Cell(u, "DOG_ID")) = Normal(Cell(x, "DOG_ID"))))).Select(
+                    Function(x)
+                        Dim e As New Dictionary(Of String, Object)(x, StringComparer.OrdinalIgnoreCase)
+                        For Each kv In If(Not name.StartsWith("PS_RPT"), Settlement(x, If(contracts, "DOG_ID", "PS_ID"), calc, debt), New Dictionary(Of String, Object) From {
+                                {"DAYS_COUNT", If(ended(x), CObj(CInt((day(calc) - day(Value(x, "D_END"))).TotalDays)), DBNull.Value)},
+                                {"OPER_COUNT", rowsOf("OPLATA").Concat(rowsOf("SPR_CONFIRM")).Count(Function(o) Normal(Cell(o, "PS_ID")) = Normal(Cell(x, "PS_ID")) AndAlso worked(o))}})
+                            e(kv.Key) = kv.Value
+                        Next
+                        If marked IsNot Nothing Then e("NAMER") = Lookup("RESIDENTS", "RESIDENT_ID", Cell(x, "RESIDENT_ID"), "NAMER")
+                        Return e
+                    End Function).Where(Function(e) (name <> "PS_RPT_PS_WORK" OrElse CInt(e("OPER_COUNT")) > 0) AndAlso
+                        (wanted Is Nothing OrElse {"1:0", "2:1", "2:-1", "3:1", "4:-1"}.Contains(wanted & ":" & Math.Sign(CDec(e(If(debt, "SUM_ZADOL", "SUM_SALDO")))))))
         End Select
         Dim res As New CallResult()
         Dim rs As New ResultSet()
@@ -1955,65 +1970,17 @@ Public Class SqlStore
         Return s
     End Function
 
-    ''' <summary>The UK and contract reports drawn from the rows kept. PS_LIST_ZADOL (11.34): the UK of credit agreements,
-    ''' @PR_CLOSE 1 on register (no D_CLOSE), 2 taken off, @FLAG_PEREOF 1 those whose currency changed (PS_IZMEN_ZADOL);
-    ''' DOGOVOR_LIST_SALDO (11.33) / _ZADOL (11.35): the last version of each contract / credit agreement (@NO_PS '*': with no
-    ''' UK on it), @SALDO_VALUE / @ZADOL_VALUE 1 zero, 2 not zero, 3 positive, 4 negative; each with its Settlement sums at
-    ''' @D_CALC. PS_RPT_PS_OPEN / _TO_CLOSE (11.38): the UK on register at @D_CALC (D_PS by it, no D_CLOSE before it; NULL:
-    ''' today), _TO_CLOSE those whose contract ended (D_END) before it; DAYS_COUNT the days since that end; PS_RPT_PS_WORK the
-    ''' UK with payments (D_REFER) or PD (D_DOC) from @D_CALC_BEG to @D_CALC_END, OPER_COUNT their number. All of the bank
-    ''' (NULL: every bank), the client @RESIDENT_ID or group @GROUP_ID (-1: all), @PS_ID, @DOG_ID, @KVALK, the kind @VID_KONTR (0, NULL:
-    ''' all) and the ranges X_BEG..X_END of the row's column X.</summary>
-    Private Function ReportedRows(name As String, args As List(Of SqlArg)) As CallResult
-        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
-        Dim arg = Function(k As String) If(passed.ContainsKey(k) AndAlso TdsType.ToText(passed(k)).Trim() <> "" AndAlso Normal(passed(k)) <> "0", passed(k), Nothing)
-        Dim rowsOf = Function(t As String) If(tables.ContainsKey(t), tables(t).Rows, New List(Of Dictionary(Of String, Object)))
-        Dim day = Function(v As Object) TdsType.ToDate(v).Date
-        Dim contracts = name.StartsWith("DOGOVOR"), calc = If(arg("D_CALC"), CObj(Today))
-        Dim members = rowsOf("RESIDENTS_GROUPS").Where(Function(m) Normal(Cell(m, "GROUP_ID")) = Normal(arg("GROUP_ID"))).Select(Function(m) Normal(Cell(m, "RESIDENT_ID"))).ToList()
-        Dim rows = rowsOf(If(contracts, "DOGOVOR", "PS")).Where(Function(x) (Not contracts OrElse Normal(Value(x, "PR_LAST")) = "1") AndAlso
-            (arg("BANK_ID") Is Nothing OrElse TypeOf Cell(x, "BANK_ID") Is DBNull OrElse Normal(Cell(x, "BANK_ID")) = Normal(arg("BANK_ID"))) AndAlso
-            {"RESIDENT_ID", "PS_ID", "DOG_ID", "KVALK"}.All(Function(k) arg(k) Is Nothing OrElse Normal(Value(x, k)) = Normal(arg(k))) AndAlso
-            (arg("GROUP_ID") Is Nothing OrElse Normal(arg("GROUP_ID")) = "-1" OrElse members.Contains(Normal(Cell(x, "RESIDENT_ID")))) AndAlso (arg("VID_KONTR") Is Nothing OrElse KindOf(x) = TdsType.ToText(arg("VID_KONTR")).Trim()) AndAlso
-            (name.StartsWith("PS_RPT") OrElse IsCredit(KindOf(x)) = name.EndsWith("ZADOL")) AndAlso
-            passed.Keys.Where(Function(k) (k.EndsWith("_BEG") OrElse k.EndsWith("_END")) AndAlso Not k.StartsWith("D_CALC") AndAlso arg(k) IsNot Nothing).All(
-                Function(k) Not TypeOf Value(x, k.Substring(0, k.Length - 4)) Is DBNull AndAlso If(k.EndsWith("_BEG"), 1, -1) * day(Value(x, k.Substring(0, k.Length - 4))).CompareTo(day(arg(k))) >= 0)).ToList()
-        Dim ended = Function(x As Dictionary(Of String, Object)) Not TypeOf Value(x, "D_END") Is DBNull AndAlso day(Value(x, "D_END")) < day(calc)
-        Dim open = Function(x As Dictionary(Of String, Object)) (TypeOf Cell(x, "D_PS") Is DBNull OrElse day(Cell(x, "D_PS")) <= day(calc)) AndAlso
-                       (TypeOf Cell(x, "D_CLOSE") Is DBNull OrElse day(Cell(x, "D_CLOSE")) > day(calc)) AndAlso (name <> "PS_RPT_PS_TO_CLOSE" OrElse ended(x))
-        Dim worked = Function(o As Dictionary(Of String, Object))
-                         Dim d = If(TypeOf Cell(o, "D_REFER") Is DBNull, Cell(o, "D_DOC"), Cell(o, "D_REFER"))
-                         Return Not TypeOf d Is DBNull AndAlso {"D_CALC_BEG", "D_CALC_END"}.All(Function(k) arg(k) Is Nothing OrElse If(k.EndsWith("_BEG"), 1, -1) * day(d).CompareTo(day(arg(k))) >= 0)
-                     End Function
-        If name = "PS_RPT_PS_OPEN" OrElse name = "PS_RPT_PS_TO_CLOSE" Then rows = rows.Where(open).ToList()
-        If name = "PS_LIST_ZADOL" AndAlso arg("PR_CLOSE") IsNot Nothing Then rows = rows.Where(Function(x) TypeOf Cell(x, "D_CLOSE") Is DBNull = (Normal(arg("PR_CLOSE")) = "1")).ToList()
-        If name = "PS_LIST_ZADOL" AndAlso arg("FLAG_PEREOF") IsNot Nothing Then rows = rows.Where(Function(x) rowsOf("PS_IZMEN_ZADOL").Any(Function(z) Normal(Cell(z, "PS_ID")) = Normal(Cell(x, "PS_ID")))).ToList()
-        If contracts AndAlso arg("NO_PS") IsNot Nothing Then rows = rows.Where(Function(x) Not rowsOf("PS").Any(Function(u) Normal(Cell(u, "DOG_ID")) = Normal(Cell(x, "DOG_ID")))).ToList()
-        Dim wanted = Normal(If(arg("SALDO_VALUE"), arg("ZADOL_VALUE")))
-        Dim rs As New ResultSet()
-        rs.Columns.AddRange(procs(name).Sets(0))
-        For Each x In rows
-            Dim extra = If(Not name.StartsWith("PS_RPT"), Settlement(x, If(contracts, "DOG_ID", "PS_ID"), calc, name.EndsWith("ZADOL")), New Dictionary(Of String, Object) From {
-                {"DAYS_COUNT", If(ended(x), CObj(CInt((day(calc) - day(Value(x, "D_END"))).TotalDays)), DBNull.Value)},
-                {"OPER_COUNT", rowsOf("OPLATA").Concat(rowsOf("SPR_CONFIRM")).Count(Function(o) Normal(Cell(o, "PS_ID")) = Normal(Cell(x, "PS_ID")) AndAlso worked(o))}})
-            If name = "PS_RPT_PS_WORK" AndAlso CInt(extra("OPER_COUNT")) = 0 Then Continue For
-            Dim sign = If(contracts, Math.Sign(CDec(extra(If(name.EndsWith("ZADOL"), "SUM_ZADOL", "SUM_SALDO")))), 0)
-            If (wanted = "1" AndAlso sign <> 0) OrElse (wanted = "2" AndAlso sign = 0) OrElse (wanted = "3" AndAlso sign <= 0) OrElse (wanted = "4" AndAlso sign >= 0) Then Continue For
-            rs.Rows.Add(rs.Columns.Select(Function(c) If(extra.ContainsKey(c), extra(c), Value(x, c))).ToArray())
-        Next
-        Dim res As New CallResult()
-        res.Sets.Add(rs)
-        Return res
-    End Function
-
     ''' <summary>The rows of a table a report's filters ask for: those Filtered takes (the clients of the group @GROUP_ID, a pair
-    ''' @X_S/@X_PO the range of the row's X), an id that is no column of the rows (a violation's @DOG_ID) the row's joined one (its
-    ''' UK's), every other passed value as Matches takes it.</summary>
+    ''' @X_S/@X_PO or @X_BEG/@X_END the range of the row's X, the kind @VID_KONTR), an id that is no column of the rows (a violation's
+    ''' @DOG_ID) or a contract's column (a UK's @KVALK) the row's joined one (its UK's, its contract's), every other passed value as
+    ''' Matches takes it.</summary>
     Private Function ReportRows(name As String, tableName As String, passed As Dictionary(Of String, Object)) As IEnumerable(Of Dictionary(Of String, Object))
         Dim t As Table = Nothing
         If Not tables.TryGetValue(tableName, t) Then t = New Table()
         Dim narrow = Filtered(name, Function(r) True, passed)
-        Dim joined = passed.Where(Function(kv) kv.Key.EndsWith("_ID") AndAlso Not t.Columns.Contains(kv.Key, StringComparer.OrdinalIgnoreCase) AndAlso Normal(kv.Value) <> ChrW(0) AndAlso Normal(kv.Value) <> "0").ToList()
+        Dim joined = passed.Where(Function(kv) (ContractColumns.Contains(kv.Key.ToUpperInvariant()) OrElse kv.Key.EndsWith("_ID") AndAlso Not t.Columns.Contains(kv.Key, StringComparer.OrdinalIgnoreCase)) AndAlso
+                                      Normal(kv.Value) <> ChrW(0) AndAlso Normal(kv.Value) <> "0").ToList()
+        joined.ForEach(Sub(kv) passed.Remove(kv.Key))
         Return t.Rows.Where(Function(r) Matches(r, passed, t) AndAlso narrow(r) AndAlso joined.All(Function(kv) Normal(Value(r, kv.Key)) = Normal(kv.Value))).ToList()
     End Function
 
@@ -2410,7 +2377,7 @@ Public Class SqlStore
     ''' another document (N_KONTR, D_KONTR); @FLAG_DIRECTION 1 the credits (directions 1, 7, 8), -1 the debits (2, 9, 0);
     ''' @FLAG_STATUS 1 the UK on register (no D_CLOSE), 0 those taken off; UK_SELECT_181 @TYPE 1 contracts, 2 credit
     ''' agreements, @FLAG_ACCEPT 1 the UK accepted from another bank; the lists' @VID_KONTR a list of kinds; VIDOP_SELECT
-    ''' @TYPE the operation codes for contracts (1) or credit agreements (2); the advanced payment filter's X_BEG..X_END ranges (the payment report's X_S..X_PO), X_LIST lists "A#B" (currencies by their first three
+    ''' @TYPE the operation codes for contracts (1) or credit agreements (2); the advanced payment filter's X_BEG..X_END ranges (the payment report's X_S..X_PO; a report's of the column as the row answers it, text by its order), X_LIST lists "A#B" (currencies by their first three
     ''' characters), @FLAG_PRIZ_OUT 1 set, 2 not set, @TYPE_SCHET_ID the account's type, @NAMEP a part of the counterparty's
     ''' name; PS_SELECT_FOR_PEREOF (16.2) leaves out the UK that already hold a change (UK_MOD) of @D_PS_MOD on the basis
     ''' @PRIZ_PEREOF (the change about to be made, no columns of the UK), or of any basis from @FILTR_D_BEG to @FILTR_D_END.</summary>
@@ -2479,9 +2446,9 @@ Public Class SqlStore
         If direction IsNot Nothing Then rules.Add(Function(r) If(direction = "1", {"1", "7", "8"}, {"2", "9", "0"}).Contains(Normal(Cell(r, "DIRECTION"))))
         ' The lists of contracts, payments and PD send the kinds their «код вида» menus name as one string of digits
         ' ("12349", "56", "1"): the rows whose contract (UK) is of one of those kinds.
-        If name = "DOGOVOR_SELECT_LAST_NPP" OrElse name = "OPLATA_SELECT_181" OrElse name = "SPR_CONFIRM_SELECT_PD_181I" Then
+        If name = "DOGOVOR_SELECT_LAST_NPP" OrElse name = "OPLATA_SELECT_181" OrElse name = "SPR_CONFIRM_SELECT_PD_181I" OrElse CheckReports.Contains(name) Then
             Dim kinds = take("VID_KONTR")
-            If kinds IsNot Nothing Then rules.Add(Function(r) KindOf(r) <> "" AndAlso kinds.Contains(KindOf(r)))
+            If kinds IsNot Nothing AndAlso kinds <> "0" Then rules.Add(Function(r) KindOf(r) <> "" AndAlso kinds.Contains(KindOf(r)))
         End If
         ' VIDOP_SELECT @TYPE (Read_VIDOP_DS_2): 1 the operation codes used in payments under contracts, 2 under credit agreements,
         ' leaving out those whose flag the codes' tuner (FrmTunerVIDOP: KODOP_FOR_KONTRAKT, KODOP_FOR_KREDIT) removed; 0 all.
@@ -2516,9 +2483,10 @@ Public Class SqlStore
                 Else
                     Dim upper = k.EndsWith("_END") OrElse k.EndsWith("_PO")
                     rules.Add(Function(r)
-                                  Dim v = Cell(r, column)
+                                  Dim v = If(CheckReports.Contains(name), Value(r, column), Cell(r, column))
                                   If TypeOf v Is DBNull Then Return False
-                                  Dim c = If(TypeOf bound Is Date OrElse TypeOf v Is Date, TdsType.ToDate(v).Date.CompareTo(TdsType.ToDate(bound).Date), Amount(v).CompareTo(Amount(bound)))
+                                  Dim c = If(TypeOf bound Is Date OrElse TypeOf v Is Date, TdsType.ToDate(v).Date.CompareTo(TdsType.ToDate(bound).Date),
+                                             If(Decimal.TryParse(TdsType.ToText(v), NumberStyles.Float, CultureInfo.InvariantCulture, Nothing), Amount(v).CompareTo(Amount(bound)), String.CompareOrdinal(Normal(v), Normal(bound))))
                                   Return If(upper, c <= 0, c >= 0)
                               End Function)
                 End If
