@@ -1843,9 +1843,9 @@ Public Class SqlStore
     ''' STAT_OVK (11.28): per user (UID, LOGIN, UID_NAME) and register (TABLE_NAME) the records the user entered (KOL: the event
     ''' journal's additions) from @D_BEGIN to @D_END by the time of entry (@BY_DATE_ENTER 1) or by the record's own date (0:
     ''' D_REFER, D_DOC, D_PS or D_KONTR).
-    ''' The UK and contract lists, each row with its Settlement sums at @D_CALC (NULL: today), of the bank (rows of no bank:
+    ''' The UK and contract lists, each row with the client's name and its Settlement sums at @D_CALC (NULL: today), of the bank (rows of no bank:
     ''' every bank's): PS_LIST_SALDO (11.32) the UK of the clients the user marked for the saldo report (TUNER_REPORTS, report
-    ''' PS_SALDO, as its form saves them), with the client's name; PS_LIST_ZADOL (11.34) the UK of credit agreements, @PR_CLOSE 1 on register (no
+    ''' PS_SALDO, as its form saves them); PS_LIST_ZADOL (11.34) the UK of credit agreements, @PR_CLOSE 1 on register (no
     ''' D_CLOSE), 2 taken off, @FLAG_PEREOF 1 those whose currency changed (PS_IZMEN_ZADOL); DOGOVOR_LIST_SALDO (11.33) /
     ''' _ZADOL (11.35): the last version of each contract / credit agreement (@NO_PS '*': with no UK on it), @SALDO_VALUE /
     ''' @ZADOL_VALUE 1 zero, 2 not zero, 3 positive, 4 negative. PS_RPT_PS_OPEN / _TO_CLOSE (11.38): the UK on register at
@@ -1928,7 +1928,7 @@ Public Class SqlStore
                                 {"OPER_COUNT", rowsOf("OPLATA").Concat(rowsOf("SPR_CONFIRM")).Count(Function(o) Normal(Cell(o, "PS_ID")) = Normal(Cell(x, "PS_ID")) AndAlso worked(o))}})
                             e(kv.Key) = kv.Value
                         Next
-                        If marked IsNot Nothing Then e("NAMER") = Lookup("RESIDENTS", "RESIDENT_ID", Cell(x, "RESIDENT_ID"), "NAMER")
+                        e("NAMER") = Lookup("RESIDENTS", "RESIDENT_ID", Cell(x, "RESIDENT_ID"), "NAMER")
                         Return e
                     End Function).Where(Function(e) (name <> "PS_RPT_PS_WORK" OrElse CInt(e("OPER_COUNT")) > 0) AndAlso
                         (wanted Is Nothing OrElse {"1:0", "2:1", "2:-1", "3:1", "4:-1"}.Contains(wanted & ":" & Math.Sign(CDec(e(If(debt, "SUM_ZADOL", "SUM_SALDO")))))))
