@@ -247,6 +247,7 @@ Partial Public Class FrmUK_Credit
                     D_CLOSE = gridPerevod("D_CLOSE", gridPerevod.Rows.Count - 1).FormattedValue.ToString.Trim
                 End If
                 Dim ZadolForm = New FrmZADOLD(Action.Edit, _resident_id, _ps_id, tbD_UK.Text, D_CLOSE, PD_ID)
+                ZadolForm.ShowDialog()
             Case 3
                 Dim FrmSpD = New FrmSPR_CONFIRM_VBKD(_resident_id, _ps_id, PD_ID)
                 FrmSpD.ShowDialog()

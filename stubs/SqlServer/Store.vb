@@ -259,6 +259,14 @@ Public Class SqlStore
             ' answered as PD_ID; when the UK has none, the PD it adds is answered as PD_NEW_ID (PD_ID 0).
             Dim formPd = If(name = "SPR_CONFIRM_INSERT_FROM_STAT", t.Rows.FirstOrDefault(Function(x) Normal(Cell(x, "PS_ID")) = Normal(passed("PS_ID")) AndAlso Normal(Cell(x, "REGNUM")) = Normal(passed("REGNUM"))), Nothing)
             If formPd IsNot Nothing Then passed("PD_ID") = formPd("PD_ID") : verb = "UPDATE"
+            ' The PD holds the form's number, its date (REGNUM's middle part), kind 02_4 (ИМ, goods brought in) or 02_3, currency
+            ' (G07_KOD by its letter code) and value, under its UK's instruction (PRIZ_138 as the PD card counts it; none: 0).
+            If name = "SPR_CONFIRM_INSERT_FROM_STAT" Then
+                passed("N_GTD") = passed("REGNUM") : passed("SUMP") = passed("G07_STOIM") : passed("KODD") = If(Normal(passed("G04")) = "ИМ", "02_4", "02_3")
+                passed("D_DOC") = Date.ParseExact(TdsType.ToText(passed("REGNUM")).Split("/"c)(1), "ddMMyy", CultureInfo.InvariantCulture)
+                passed("VALP") = Lookup("VALW", "KOD_LAT", passed("G07_KOD"), "KOD")
+                Dim instruction = Lookup("PS", "PS_ID", passed("PS_ID"), "PRIZ_138") : passed("PRIZ_138") = If(TypeOf instruction Is DBNull, "0", instruction)
+            End If
             Dim current As Dictionary(Of String, Object) = Nothing
             Dim newKey As Object = Nothing
             Dim selected As List(Of Dictionary(Of String, Object)) = Nothing
@@ -3285,7 +3293,7 @@ Public Class SqlStore
     ''' OPLATA rows (OPLATA_TYPE 0) and those of its VBK, OPLATA_VBK rows (OPLATA_TYPE 1, OPL_ID their OPL_VBK_ID); CRP_VBK_OPLATA_138
     ''' (a credit VBK's operations) the same, those up to @D_CALC, by date. UK_PD_SELECT: a UK's PD so, SPR_CONFIRM rows (PD_TYPE 0)
     ''' and SPR_CONFIRM_VBK rows (PD_TYPE 1, PD_ID their PD_VBK_ID), each of its subsection of section III; a credit UK's
-    ''' by the credit card's codes (5, 3).</summary>
+    ''' by the credit card's codes (5, 3), with its debt changes (2) and other fulfilment (4).</summary>
     Private Function PaymentsOf(name As String, args As List(Of SqlArg)) As CallResult
         Dim passed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
         For Each a In args
@@ -3301,6 +3309,13 @@ Public Class SqlStore
         Dim uk = rowsOf("PS").FirstOrDefault(Function(x) Normal(Cell(x, "PS_ID")) = arg("PS_ID"))
         Dim ownKind = 0, vbkKind = 1
         If pds AndAlso uk IsNot Nothing AndAlso Normal(Value(uk, "IS_CONTRACT")) = "0" Then ownKind = 5 : vbkKind = 3
+        ' ... and lists with them its debt changes (2, PS_IZMEN_ZADOL) and other fulfilment (4, ISPOLNEN) under the PD's names.
+        For Each k In {Tuple.Create(2, "PS_IZMEN_ZADOL", "IZM_ID", "D_IZM", "KOD"), Tuple.Create(4, "ISPOLNEN", "IS_ID", "D_DOC", "KODZ")}.Where(Function(x) ownKind = 5)
+            For Each r In rowsOf(k.Item2).Where(Function(x) Normal(Cell(x, "PS_ID")) = arg("PS_ID"))
+                found.Add(Tuple.Create(k.Item1, New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {
+                    {"PD_ID", Cell(r, k.Item3)}, {"D_DOC", Cell(r, k.Item4)}, {"KODD", Cell(r, k.Item5)}, {"VALK", Cell(r, "VALK")}, {"SUMK", Cell(r, "SUMK")}, {"PRIM_VBK", Cell(r, "PRIM")}}))
+            Next
+        Next
         If name <> "DOGOVOR_SELECT_LIST_OPLATA" Then
             For Each r In rowsOf(own).Where(Function(x) Normal(Cell(x, "PS_ID")) = arg("PS_ID"))
                 found.Add(Tuple.Create(ownKind, r))

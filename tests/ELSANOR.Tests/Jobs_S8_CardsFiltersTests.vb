@@ -61,16 +61,36 @@ Public Class Jobs_S8_CardsFiltersTests
     End Sub
 
     <Fact>
-    Public Sub CreditUkCard_ItsDocumentsAreChangedAndDeleted() ' 6.6, the credit UK card's «ПД»: one of a transferred VBK, one of the bank
+    Public Sub CreditUkCard_ItsDocumentsAreChangedAndDeleted() ' 6.6, the credit UK card's «ПД»: one of a transferred VBK, one of the bank, a debt change, an other fulfilment
         Using jobs As New DocumentJobs(db)
             Dim a = jobs.RegisterUK(credit:=True)
             Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
-            Dim listed As String() = Nothing, left As String() = Nothing, edited As String = Nothing
+            Dim listed As String() = Nothing, left As String() = Nothing, edited As String = Nothing, others As String() = Nothing, othersLeft As String() = Nothing, debtEdited As String = Nothing
             Dim rowsOf = Function(grid As DataGridView) grid.Rows.Cast(Of DataGridViewRow).
-                             Select(Function(r) CStr(CType(r.DataBoundItem, DataRowView)("PD_TYPE")) & " " & CStr(CType(r.DataBoundItem, DataRowView)("N_GTD"))).ToArray()
+                             Select(Function(r) CStr(CType(r.DataBoundItem, DataRowView)("PD_TYPE")) & " " & CType(r.DataBoundItem, DataRowView)("N_GTD").ToString()).ToArray()
             Dim choose = Sub(grid As DataGridView, nGtd As String)
-                             grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(CType(r.DataBoundItem, DataRowView)("N_GTD")) = nGtd).Cells("PD_ID")
+                             grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CType(r.DataBoundItem, DataRowView)("N_GTD").ToString() = nGtd).Cells("PD_ID")
                          End Sub
+            ' The debt change and the other fulfilment (PD_TYPE 2, 4): date, kind, sum as the grid shows them.
+            Dim othersOf = Function(grid As DataGridView) grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CType(r.DataBoundItem, DataRowView)).
+                             Where(Function(r) {"2", "4"}.Contains(CStr(r("PD_TYPE")))).
+                             Select(Function(r) CStr(r("PD_TYPE")) & " " & CDate(r("D_DOC")).ToString("dd.MM.yyyy") & " " & CStr(r("KODD")) & " " & CDec(r("SUMK")).ToString("0")).OrderBy(Function(x) x).ToArray()
+            Dim chooseType = Sub(grid As DataGridView, type As String)
+                                 grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(CType(r.DataBoundItem, DataRowView)("PD_TYPE")) = type).Cells("PD_ID")
+                             End Sub
+
+            ' A debt change entered in its card as the credit passport cards open it; an other fulfilment as its card sends it
+            ' (that card picks its ground from a reference list the seed does not hold).
+            jobs.Driving(Of FrmZADOLD)(Sub() Call New FrmZADOLD(Action.Insert, jobs.ResidentID, a).ShowDialog(),
+                Sub(d) Jobs06_UkMoreTests.OnCard(d, Sub()
+                    Field(d, "tbD_IZM").Text = "01.06.2012"
+                    CType(Field(d, "cmbKOD"), ComboBox).SelectedIndex = 0
+                    Field(d, "cmbVALK").Text = "840"
+                    Field(d, "tbSUMK").Text = "70"
+                    DocumentJobs.Handler(d, "BtnAdd_Click", d, EventArgs.Empty)
+                End Sub))
+            jobs.Rows("ISPOLNEN_INSERT", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a, "@D_DOC", New Date(2012, 7, 2), "@KODZ", "S8", "@SUMK", 30D, "@VALK", "840",
+                      "@PRIM", DBNull.Value, "@UID", 1, "@RC", 0, "@IS_ID", 0)
 
             jobs.Driving(Of FrmUK_Credit)(Sub() frm.Edit(),
                 Sub(card) Jobs06_UkMoreTests.OnCard(card, Sub()
@@ -110,6 +130,7 @@ Public Class Jobs_S8_CardsFiltersTests
                     DocumentJobs.Handler(card, "mnuCurrentBank_Click", card, EventArgs.Empty)
                     Dim grid = CType(Field(card, "gridPD"), DataGridView)
                     listed = rowsOf(grid)
+                    others = othersOf(grid)
                     ' «Изменить» on the VBK's PD: its card opens filled; the sums changed and saved.
                     choose(grid, "S8-ВБК")
                     Jobs06_UkMoreTests.WhenOpen(Of FrmSPR_CONFIRM_VBKD)(
@@ -126,10 +147,30 @@ Public Class Jobs_S8_CardsFiltersTests
                     DocumentJobs.Handler(card, "btnRemovePD_Click", card, EventArgs.Empty)
                     left = rowsOf(grid)
                 End Sub), DialogResult.Yes)
+            ' «Изменить» on the debt change opens its card filled; «Удалить» on the other fulfilment, answered «Да», then «OK».
+            jobs.Driving(Of FrmUK_Credit)(Sub() frm.Edit(),
+                Sub(card) Jobs06_UkMoreTests.OnCard(card, Sub()
+                    CType(Field(card, "cmbVBKSection"), ComboBox).SelectedValue = "R3"
+                    CType(Field(card, "tabs"), TabControl).SelectedTab = CType(Field(card, "tabPDInfo"), TabPage)
+                    Dim grid = CType(Field(card, "gridPD"), DataGridView)
+                    chooseType(grid, "2")
+                    Jobs06_UkMoreTests.WhenOpen(Of FrmZADOLD)(
+                        Sub(d)
+                            debtEdited = Field(d, "tbD_IZM").Text & " " & Field(d, "tbSUMK").Text
+                            d.Close()
+                        End Sub)
+                    DocumentJobs.Handler(card, "btnEditPD_Click", card, EventArgs.Empty)
+                    chooseType(grid, "4")
+                    DocumentJobs.Handler(card, "btnRemovePD_Click", card, EventArgs.Empty)
+                    othersLeft = othersOf(grid)
+                End Sub), DialogResult.Yes, DialogResult.OK)
 
-            Assert.Equal({"3 S8-ВБК", "5 S8-СВОЙ"}, listed.OrderBy(Function(x) x))
+            Assert.Equal({"2 ", "3 S8-ВБК", "4 ", "5 S8-СВОЙ"}, listed.OrderBy(Function(x) x))
+            Assert.Equal({"2 01.06.2012 00151 70", "4 02.07.2012 S8 30"}, others)
+            Assert.StartsWith("01.06.2012 70", debtEdited)
+            Assert.Equal({"2 01.06.2012 00151 70"}, othersLeft)
             Assert.Equal("S8-ВБК 100,00", edited)
-            Assert.Equal({"3 S8-ВБК"}, left)
+            Assert.Equal({"2 ", "3 S8-ВБК", "4 "}, left.OrderBy(Function(x) x))
             Assert.Equal(90D, CDec(jobs.Rows("SPR_CONFIRM_VBK_SELECT", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a).Rows.Cast(Of DataRow).Single()("SUMP")))
             Assert.Empty(jobs.Rows("SPR_CONFIRM_SELECT_PD_181I", "@RESIDENT_ID", jobs.ResidentID).Rows)
         End Using
