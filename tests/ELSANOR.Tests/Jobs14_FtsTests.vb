@@ -449,13 +449,17 @@ Public Class Jobs14_FtsTests
         ReadBCCASSET()
         Dim esDir = NewFolder("essf_"), kvitDir = NewFolder("kvit_"), protocols = NewFolder("prot_")
         Dim nEs = CLng(Date.Now.Ticks Mod 1000000000L) * 10 + 5
-        Dim nPc = "2405" & (nEs Mod 9000 + 1000) & "/1000/0000/1/1"
-        Dim resident = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «СФ»", "@NAMER_FOR_LIST", "ООО «СФ»")
-        Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", resident, "@N_PS", nPc)
+        ' The form's UK: one registered in its card on a contract of the client.
+        Dim nPc As String
+        Using jobs As New DocumentJobs(db)
+            Dim uk = jobs.RegisterUK()
+            jobs.Rows("RESIDENTS_UPDATE", "@RESIDENT_ID", jobs.ResidentID, "@NAMER", "ООО «СФ»", "@NAMER_FOR_LIST", "ООО «СФ»")
+            nPc = CStr(jobs.Rows("UK_SELECT", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single(Function(r) CInt(r("PS_ID")) = uk)("N_PS"))
+        End Using
         StatEs(esDir, nEs, "1000", nPc)
         Dim regnum = "10702070/" & Date.Today.AddDays(-3).ToString("ddMMyy") & "/" & (nEs Mod 10000000).ToString("0000000")
         Dim listed As New List(Of String)
-        Dim loaded As String = Nothing, canShow As Boolean
+        Dim loaded As String = Nothing, canShow As Boolean, shown As String = Nothing
         Dim before = Directory.GetFiles(Path.GetTempPath(), "Книга*.xlsx").ToList()
         Dim main = MainWindow()
         Dim kept = {Common.gPathFromFTS_347PP_EM, Common.gPathToFTS_347PP_KVIT, Common.gPathProtokol}
@@ -471,7 +475,9 @@ Public Class Jobs14_FtsTests
                 End Sub)
                 Run(main, "MnuSTAT_ES_Click")
             End Using
-            Using answers = New ModalAnswers().Answer(Of FrmSF_LOAD_REPORT)(
+            ' «Перейти к просмотру ПД» opens the PD the form made: its number, date, kind, currency and value.
+            Using answers = New ModalAnswers().Answer(Of FrmPDD)(
+                Sub(d) shown = String.Join(" ", d.tbN_GTD.Text, d.tbD_DOC.Text, d.cmbKODD.Text, d.cmbVALP.Text, d.tbSUMP.Text)).Answer(Of FrmSF_LOAD_REPORT)(
                 Sub(f)
                     f.cmbResidents.SelectedIndex = f.cmbResidents.FindString("ООО «СФ»")
                     f.btnPrint.PerformClick()
@@ -482,6 +488,7 @@ Public Class Jobs14_FtsTests
                     f.gridSF.CurrentCell = ours.Cells("REGNUM")
                     loaded = CStr(ours.Cells("D_LOAD").FormattedValue)
                     canShow = f.btnShowPD.Enabled
+                    f.btnShowPD.PerformClick()
                     f.btnExcel.PerformClick()
                 End Sub)
                 Run(main, "mnuSF_REPORTfromFTSMnu_Click")
@@ -496,6 +503,7 @@ Public Class Jobs14_FtsTests
         Assert.Contains(regnum & " ООО «СФ»", listed)
         Assert.Equal(Date.Today.ToString("dd.MM.yyyy"), loaded)
         Assert.True(canShow)
+        Assert.Equal(String.Join(" ", regnum, Date.Today.AddDays(-3).ToString("dd.MM.yyyy"), "02_3", "840", "500,00"), shown)
         Dim written = Directory.GetFiles(Path.GetTempPath(), "Книга*.xlsx").Except(before).Where(
             Function(f)
                 Using book As New ClosedXML.Excel.XLWorkbook(f)
