@@ -122,7 +122,7 @@ Public Class SqlStore
             If name = "U172_INFO_CHECK_COMPLIANCE" Then Return GasPaymentCheck(args)
             If name = "SPR_SELECT_BY_RESIDENT_ID" Then Return CertificatesOf(args)
             If name.EndsWith("_CLEAR") Then Return Cleared(name.Substring(0, name.Length - "_CLEAR".Length), args)
-            If name.EndsWith("_DECADE_DELETE") Then Return PeriodCleared(name.Substring(0, name.Length - "_DECADE_DELETE".Length), args)
+            If name.EndsWith("_DECADE_DELETE") Then Return Cleared(name.Substring(0, name.Length - "_DECADE_DELETE".Length), args)
             If name = "RESIDENTS_GROUP_DELETE" Then Cleared("RESIDENTS_GROUPS", args)
             If name = "RESIDENTS_DELETE" AndAlso ClientInUse(args) IsNot Nothing Then Return ClientInUse(args)
             If name = "RESIDENTS_DELETE" OrElse name = "RESIDENTS_DELETE_ALL" Then ClientRowsDeleted(args)
@@ -2080,29 +2080,19 @@ Public Class SqlStore
         Return res
     End Function
 
-    ''' <summary>*_DECADE_DELETE («Очистка журнала» of 4498-У): the archives of the period (@BANK_ID, @YEAR, @MONTH, @DECADE)
-    ''' go with their lines (*_DETAILS of their key). (No notice is kept on the VBK and SPD archives, so none is refused: 10.)</summary>
-    Private Function PeriodCleared(tableName As String, args As List(Of SqlArg)) As CallResult
-        Dim t As Table = Nothing, details As Table = Nothing
-        If Not tables.TryGetValue(tableName, t) Then Return StatusAnswer(0)
-        Dim given = args.Where(Function(a) Not a.Name.StartsWith("#") AndAlso Not IsStatus(a.Name) AndAlso t.Columns.Contains(a.Name, StringComparer.OrdinalIgnoreCase)).ToList()
-        Dim period = t.Rows.Where(Function(r) given.All(Function(a) Normal(Cell(r, a.Name)) = Normal(a.Value))).ToList()
-        Dim key = keys(tableName)
-        If tables.TryGetValue(tableName & "_DETAILS", details) Then details.Rows.RemoveAll(Function(d) period.Any(Function(r) Normal(Cell(r, key)) = Normal(Cell(d, key))))
-        t.Rows.RemoveAll(Function(r) period.Contains(r))
-        Save()
-        Return StatusAnswer(0)
-    End Function
-
     ''' <summary>A *_CLEAR procedure (RESIDENTS_GROUPS_CLEAR: a group's members before those chosen are written again;
     ''' VK_INF_TUNER_CLEAR: the user's informer filter before it is saved again) removes the rows of its table that hold
     ''' every passed value that is one of its columns (@UID where the rows keep whose they are); RESIDENTS_GROUP_DELETE so
-    ''' removes the deleted group's members.</summary>
+    ''' removes the deleted group's members, *_DECADE_DELETE («Очистка журнала» of 4498-У) the archives of the period
+    ''' (@BANK_ID, @YEAR, @MONTH, @DECADE) with their lines (*_DETAILS of their key). (No notice is kept on the VBK and SPD
+    ''' archives, so none is refused: 10.)</summary>
     Private Function Cleared(tableName As String, args As List(Of SqlArg)) As CallResult
-        Dim t As Table = Nothing
+        Dim t As Table = Nothing, details As Table = Nothing
         If tables.TryGetValue(tableName, t) Then
             Dim given = args.Where(Function(a) Not a.Name.StartsWith("#") AndAlso Not IsStatus(a.Name) AndAlso t.Columns.Contains(a.Name, StringComparer.OrdinalIgnoreCase)).ToList()
-            If given.Count > 0 AndAlso t.Rows.RemoveAll(Function(r) given.All(Function(a) Normal(Cell(r, a.Name)) = Normal(a.Value))) > 0 Then Save()
+            Dim gone = t.Rows.Where(Function(r) given.Count > 0 AndAlso given.All(Function(a) Normal(Cell(r, a.Name)) = Normal(a.Value))).ToList()
+            If gone.Count > 0 AndAlso tables.TryGetValue(tableName & "_DETAILS", details) Then details.Rows.RemoveAll(Function(d) gone.Any(Function(r) Normal(Cell(r, keys(tableName))) = Normal(Cell(d, keys(tableName)))))
+            If t.Rows.RemoveAll(Function(r) gone.Contains(r)) > 0 Then Save()
         End If
         Return StatusAnswer(0)
     End Function
