@@ -2591,7 +2591,8 @@ Public Class SqlStore
                 Dim kindType = Lookup("VID_KONTR", "KOD", kind, "TYPE")
                 Return If(TypeOf kindType Is DBNull, DBNull.Value, CObj(If(Normal(kindType) = "2", 0, 1)))
             Case "NAMER_FOR_LIST"
-                Return If(TdsType.ToText(Cell(r, "NAMER_S")).Trim() <> "", Cell(r, "NAMER_S"), Cell(r, "NAMER"))
+                ' (A client's record that keeps no name of its own answers its client's.)
+                Return If(TdsType.ToText(Value(r, "NAMER_S")).Trim() <> "", Value(r, "NAMER_S"), Value(r, "NAMER"))
             Case "NAME_TYPE"
                 If r.ContainsKey("TYPE_SCHET_ID") Then Return Lookup("TYPES_SCHETS", "TYPE_SCHET_ID", Cell(r, "TYPE_SCHET_ID"), "NAME_TYPE")
                 Return Lookup(If(r.ContainsKey("PARTNER_ID"), "TYPES_IN_PART", "TYPES_RESIDENTS"), "TYPE", Cell(r, "TYPE"), "NAME_TYPE")

@@ -26,21 +26,23 @@ Public Class Jobs_S8_SearchJournalsTests
             jobs.AddPayment("30")
             Dim mine = GroupOf(jobs, jobs.ResidentID)
             Dim theirs = GroupOf(jobs, SavedClient(db.ConnectionString(), "ООО «Без документов»"))
-            Dim found As New List(Of String)
+            Dim found As New List(Of String), names As New List(Of String)
             Using answers As New ModalAnswers()
                 Run(FFrmMain, "mnuFind_Click")
                 Dim search = FFrmSearch
                 Try
-                    For Each t In {Tuple.Create(search.tabDogovor, search.btnFindDogovor, CType(search.GridDogovor, DataGridView), "DOGOVOR_RESIDENT_ID"),
-                                   Tuple.Create(search.tabUK, search.btnFindPS, CType(search.GridUK, DataGridView), "PS_RESIDENT_ID"),
-                                   Tuple.Create(search.tabPD, search.btnFindPD, CType(search.GridPD, DataGridView), "PD_RESIDENT_ID"),
-                                   Tuple.Create(search.tabOplata, search.btnFindOplata, CType(search.GridOplata, DataGridView), "OPL_RESIDENT_ID")}
+                    For Each t In {Tuple.Create(search.tabDogovor, search.btnFindDogovor, CType(search.GridDogovor, DataGridView), "DOGOVOR_RESIDENT_ID", "DOGOVOR_NAMER"),
+                                   Tuple.Create(search.tabUK, search.btnFindPS, CType(search.GridUK, DataGridView), "PS_RESIDENT_ID", "PS_NAMER"),
+                                   Tuple.Create(search.tabPD, search.btnFindPD, CType(search.GridPD, DataGridView), "PD_RESIDENT_ID", "PD_NAMER_FOR_LIST"),
+                                   Tuple.Create(search.tabOplata, search.btnFindOplata, CType(search.GridOplata, DataGridView), "OPL_RESIDENT_ID", "OPL_NAMER_FOR_LIST")}
                         For Each group In {mine, theirs}
                             search.tabGlobalSearch.SelectedTab = t.Item1
                             search.cmbGroups.SelectedValue = group
                             t.Item2.PerformClick()
                             Dim clients = t.Item3.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells(t.Item4).Value)).Distinct()
                             found.Add(t.Item1.Name & ": " & String.Join(",", clients))
+                            ' The client's name in each found row (its list name).
+                            names.AddRange(t.Item3.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(If(r.Cells(t.Item5).Value, "")).Trim()))
                         Next
                     Next
                 Finally
@@ -49,6 +51,7 @@ Public Class Jobs_S8_SearchJournalsTests
             End Using
             Dim own = CStr(jobs.ResidentID)
             Assert.Equal({"tabDogovor: " & own, "tabDogovor: ", "tabUK: " & own, "tabUK: ", "tabPD: " & own, "tabPD: ", "tabOplata: " & own, "tabOplata: "}, found)
+            Assert.Equal({CStr(Rows(db.ConnectionString(), "RESIDENTS_SELECT_BY_ID", "@RESIDENT_ID", jobs.ResidentID).Rows(0)("NAMER")).Trim()}, names.Distinct())
         End Using
     End Sub
 
