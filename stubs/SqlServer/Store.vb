@@ -253,16 +253,19 @@ Public Class SqlStore
             If info.Key <> "" AndAlso verb <> "INSERT" Then key = info.Key
             Dim t As Table = Nothing
             If tableName <> "" AndAlso Not tables.TryGetValue(tableName, t) Then t = New Table()
-            ' SPR_CONFIRM_INSERT_FROM_STAT (14.7): a statistical form changes its UK's PD of the same registration number (REGNUM),
-            ' answered as PD_ID; when the UK has none, the PD it adds is answered as PD_NEW_ID (PD_ID 0).
-            Dim formPd = If(name = "SPR_CONFIRM_INSERT_FROM_STAT", t.Rows.FirstOrDefault(Function(x) Normal(Cell(x, "PS_ID")) = Normal(passed("PS_ID")) AndAlso Normal(Cell(x, "REGNUM")) = Normal(passed("REGNUM"))), Nothing)
+            ' SPR_CONFIRM_INSERT_FROM_STAT (14.7), _FROM_GTD (14.1): a statistical form (a DT) changes its UK's PD of the same
+            ' registration number (REGNUM; the DT's ND), answered as PD_ID; when the UK has none, the PD it adds is answered as
+            ' PD_NEW_ID (PD_ID 0).
+            Dim fromDt = name = "SPR_CONFIRM_INSERT_FROM_GTD", fromFts = fromDt OrElse name = "SPR_CONFIRM_INSERT_FROM_STAT", number = If(fromDt, "ND", "REGNUM")
+            Dim formPd = If(fromFts, t.Rows.FirstOrDefault(Function(x) Normal(Cell(x, "PS_ID")) = Normal(passed("PS_ID")) AndAlso Normal(Cell(x, number)) = Normal(passed(number))), Nothing)
             If formPd IsNot Nothing Then passed("PD_ID") = formPd("PD_ID") : verb = "UPDATE"
-            ' The PD holds the form's number, its date (REGNUM's middle part), kind 02_4 (ИМ, goods brought in) or 02_3, currency
-            ' (G07_KOD by its letter code) and value, under its UK's instruction (PRIZ_138 as the PD card counts it; none: 0).
-            If name = "SPR_CONFIRM_INSERT_FROM_STAT" Then
-                passed("N_GTD") = passed("REGNUM") : passed("SUMP") = passed("G07_STOIM") : passed("KODD") = If(Normal(passed("G04")) = "ИМ", "02_4", "02_3")
-                passed("D_DOC") = Date.ParseExact(TdsType.ToText(passed("REGNUM")).Split("/"c)(1), "ddMMyy", CultureInfo.InvariantCulture)
-                passed("VALP") = Lookup("VALW", "KOD_LAT", passed("G07_KOD"), "KOD")
+            ' The PD holds the form's number, its date (the number's middle part), kind 02_4 (ИМ, goods brought in) or 02_3 (a DT:
+            ' 01_4 or 01_3), currency (G07_KOD; a DT's G221, by its letter code) and value (G07_STOIM; G222), under its UK's
+            ' instruction (PRIZ_138 as the PD card counts it; none: 0).
+            If fromFts Then
+                passed("N_GTD") = passed(number) : passed("SUMP") = passed(If(fromDt, "G222", "G07_STOIM")) : passed("KODD") = If(fromDt, "01_", "02_") & If(Normal(passed(If(fromDt, "G011", "G04"))) = "ИМ", "4", "3")
+                passed("D_DOC") = Date.ParseExact(TdsType.ToText(passed(number)).Split("/"c)(1), "ddMMyy", CultureInfo.InvariantCulture)
+                passed("VALP") = Lookup("VALW", "KOD_LAT", passed(If(fromDt, "G221", "G07_KOD")), "KOD")
                 Dim instruction = Lookup("PS", "PS_ID", passed("PS_ID"), "PRIZ_138") : passed("PRIZ_138") = If(TypeOf instruction Is DBNull, "0", instruction)
             End If
             Dim current As Dictionary(Of String, Object) = Nothing
@@ -415,7 +418,7 @@ Public Class SqlStore
                 res.Sets.Add(rs)
             Next
             If name = "DB_VAL_OPER_181I" AndAlso selected IsNot Nothing AndAlso res.Sets.Count > 1 Then res.Sets(1) = LoanSchedules(res.Sets(1).Columns, selected)
-            If name = "SPR_CONFIRM_INSERT_FROM_STAT" AndAlso newKey IsNot Nothing Then
+            If fromFts AndAlso newKey IsNot Nothing Then
                 res.Sets(0).Rows(0)(res.Sets(0).Columns.IndexOf("PD_ID")) = 0 : res.Sets(0).Rows(0)(res.Sets(0).Columns.IndexOf("PD_NEW_ID")) = newKey
             End If
             If res.Sets.Count = 0 Then

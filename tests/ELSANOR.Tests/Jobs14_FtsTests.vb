@@ -63,10 +63,14 @@ Public Class Jobs14_FtsTests
         ReadBCCASSET()
         Dim esDir = NewFolder("esdt_"), kvitDir = NewFolder("kvit_"), chosenDir = NewFolder("kvit_"), protocols = NewFolder("prot_")
         Dim nEs = CLng(Date.Now.Ticks Mod 1000000000L) * 10
-        Dim nPc = "2401" & (nEs Mod 9000 + 1000) & "/1000/0000/2/1"
-        Dim inn = "7701234567"
-        Dim resident = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Импортёр»", "@NAMER_FOR_LIST", "ООО «Импортёр»")
-        Dim uk = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", resident, "@N_PS", nPc, "@PS_INN", inn)
+        ' The DT's UK: one registered in its card on a contract of the client (the DT names its number and INN).
+        Dim resident, uk As Integer, nPc, inn As String
+        Using jobs As New DocumentJobs(db)
+            uk = jobs.RegisterUK()
+            resident = jobs.ResidentID
+            Dim card = jobs.Rows("PS_SELECT_BY_ID", "@PS_ID", uk).Rows(0)
+            nPc = CStr(card("N_PS")) : inn = card("PS_INN").ToString()
+        End Using
         Dim foreign = GtdEs(esDir, nEs, "2000", nPc, inn)
         Dim ours = GtdEs(esDir, nEs + 1, "1000", nPc, inn)
         Dim listed As New List(Of String)
@@ -131,6 +135,19 @@ Public Class Jobs14_FtsTests
         Dim protocol = File.ReadAllText(Directory.GetFiles(protocols).Single(), Text.Encoding.Default)
         Assert.Contains(esDir, protocol)
         Assert.Contains("Всего обработано ЭС    - 2", protocol)
+
+        ' The PD the DT made, in its UK's PD list (ИМ: kind 01_4) and opened from it as the UK card's «Изменить» opens it:
+        ' the DT's number, date, currency and value.
+        Dim nd = "10702070/" & Date.Today.AddDays(-3).ToString("ddMMyy") & "/" & ((nEs + 1) Mod 10000000).ToString("0000000")
+        Dim pd = Rows(db.ConnectionString(), "UK_PD_SELECT", "@RESIDENT_ID", resident, "@PS_ID", uk).Rows.Cast(Of DataRow).Single()
+        Assert.Equal("01_4", CStr(pd("KODD")))
+        Dim shown As String = Nothing
+        Using answers = New ModalAnswers().Answer(Of FrmPDD)(Sub(d) shown = String.Join(" ", d.tbN_GTD.Text, d.tbD_DOC.Text, d.cmbVALP.Text, d.tbSUMP.Text))
+            Using card As New FrmPDD(Action.Edit, resident, CInt(pd("PD_ID")), uk)
+                card.ShowDialog()
+            End Using
+        End Using
+        Assert.Equal(String.Join(" ", nd, Date.Today.AddDays(-3).ToString("dd.MM.yyyy"), "840", "1000,00"), shown)
     End Sub
 
     ' 14.7 Приём ЭС из ФТС России о статистических формах: as 14.1 for the statistical forms.
