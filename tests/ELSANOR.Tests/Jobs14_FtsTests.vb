@@ -520,7 +520,7 @@ Public Class Jobs14_FtsTests
         Assert.Contains(regnum & " ООО «СФ»", listed)
         Assert.Equal(Date.Today.ToString("dd.MM.yyyy"), loaded)
         Assert.True(canShow)
-        Assert.Equal(String.Join(" ", regnum, Date.Today.AddDays(-3).ToString("dd.MM.yyyy"), "02_3", "840", "500,00"), shown)
+        Assert.Equal(String.Join(" ", regnum, Date.Today.AddDays(-3).ToString("dd.MM.yyyy"), "22_3", "840", "500,00"), shown)
         Dim written = Directory.GetFiles(Path.GetTempPath(), "Книга*.xlsx").Except(before).Where(
             Function(f)
                 Using book As New ClosedXML.Excel.XLWorkbook(f)
