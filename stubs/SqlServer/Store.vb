@@ -1845,7 +1845,7 @@ Public Class SqlStore
     ''' columns of its procedures.tsv line as the selecting procedures answer them (stored, else joined).
     ''' OTCHET_OPLATA_ADVANCE (11.21): the payments of the advance operation codes checked (@KODOP_&lt;code&gt;) with an advance
     ''' date D_AVANS («Контрольная дата» @KONTR_SROK_S..@KONTR_SROK_PO) not yet covered by PD or refunds (SUMK_OSTATOK above 0);
-    ''' @FLAG_PS 1 those of a UK, 2 of none; @FLAG_BANK 2 those through a bank outside Russia (KODS_IN_BANK not 643), 1 the others.
+    ''' @FLAG_PS 1 those of a UK, 2 of none (as the payment reports' filter in Filtered); @FLAG_BANK 2 those through a bank outside Russia (KODS_IN_BANK not 643), 1 the others.
     ''' PS_CHECK_F2_R62_G3_DATE (11.26): the credit UK whose initial-debt date (section 6.2, F2_R62_G3_DATE) is later than D_PS.
     ''' SPR_CONFIRM_CHECK_SUMK_2 (11.27): the UK (@STATE 1 on register, 2 taken off) whose PD dated (D_DOC) up to @D_CALC (all
     ''' without one) sum (SUM_PD of their SUMK, in the contract's currency) above the contract's SUMK; SUM_PREV the excess.
@@ -1874,12 +1874,11 @@ Public Class SqlStore
         Select Case name
             Case "OTCHET_OPLATA_ADVANCE"
                 Dim codes = passed.Keys.Where(Function(k) k.StartsWith("KODOP_", StringComparison.OrdinalIgnoreCase)).ToList().Select(Function(k) take(k)).ToList()
-                Dim ofUk = take("FLAG_PS"), abroad = take("FLAG_BANK")
+                Dim abroad = take("FLAG_BANK")
                 For Each s In {"_S", "_PO"}
                     If passed.ContainsKey("KONTR_SROK" & s) Then passed("D_AVANS" & s) = passed("KONTR_SROK" & s) : passed.Remove("KONTR_SROK" & s)
                 Next
                 rows = ReportRows(name, "OPLATA", passed).Where(Function(r) codes.Contains(Normal(Cell(r, "KODOP"))) AndAlso Not TypeOf Cell(r, "D_AVANS") Is DBNull AndAlso Remainder(r) > 0 AndAlso
-                    (ofUk Is Nothing OrElse (Normal(Cell(r, "PS_ID")) <> ChrW(0) AndAlso Normal(Cell(r, "PS_ID")) <> "0") = (ofUk = "1")) AndAlso
                     (abroad Is Nothing OrElse (TdsType.ToText(Cell(r, "KODS_IN_BANK")).Trim() <> "" AndAlso Normal(Cell(r, "KODS_IN_BANK")) <> "643") = (abroad = "2")))
             Case "PS_CHECK_F2_R62_G3_DATE"
                 rows = ReportRows(name, "PS", passed).Where(Function(r) IsCredit(KindOf(r)) AndAlso CompareValues(Cell(r, "F2_R62_G3_DATE"), Cell(r, "D_PS")).GetValueOrDefault() > 0)
