@@ -59,6 +59,7 @@ Public Class Jobs08_CurrencyOperationsTests
             frm = jobs.Open(Of FrmMDI_SVO)(MDI.MDIForm.SVO)
             Assert.Equal({CInt(jobs.Rows("SPR_VAL_OPR_SELECT_BY_ID", "@VO_ID", a).Rows(0)("SPR_ID"))}, Listed(frm.Table, "SPR_ID"))
             Assert.Equal(2, Listed(frm.GridVO, "VO_ID").Count)
+            Assert.Equal(2, CInt(CType(frm.Table, DataGridView).Rows(0).Cells("N_ROWS").Value)) ' «Количество строк»
         End Using
     End Sub
 
