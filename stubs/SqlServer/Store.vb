@@ -376,7 +376,7 @@ Public Class SqlStore
             If name.StartsWith("P788_") AndAlso (name.EndsWith("_ARJ_SELECT") OrElse name.EndsWith("_ARJ_DETAILS_SELECT_BY_FILE_ID")) AndAlso selected IsNot Nothing Then ArchiveJournal788(name, res.Sets(0), selected)
             If name = "LOG_IN_OUT_SELECT" AndAlso res.Sets.Count > 0 Then CodeNames(res.Sets(0))
             If name = "XML_VBK_ZAPROS_DFMVK_SELECT" AndAlso selected IsNot Nothing Then VbkRequestArchiveStatus(res.Sets(0), selected, passed)
-            If (name = "SPR_CONFIRM_SELECT_SPD" OrElse name = "SPR_VAL_OPR_SELECT_SVO") AndAlso res.Sets.Count > 0 Then OnePerCertificate(res.Sets(0))
+            If (name = "SPR_CONFIRM_SELECT_SPD" OrElse name = "SPR_VAL_OPR_SELECT_SVO") AndAlso res.Sets.Count > 0 Then OnePerCertificate(res.Sets(0), name = "SPR_CONFIRM_SELECT_SPD")
             ' An electronic copy's NAME_PATH_URL, as its lists show it: the path or URL, else the name of the file kept here.
             If tableName = "GRAFIC_FILES" AndAlso res.Sets.Count > 0 Then
                 Dim url = res.Sets(0).Columns.IndexOf("NAME_PATH_URL"), p = res.Sets(0).Columns.IndexOf("PATH"), n = res.Sets(0).Columns.IndexOf("NAME_FILE")
@@ -3337,25 +3337,27 @@ Public Class SqlStore
     End Function
 
     ''' <summary>SPR_CONFIRM_SELECT_SPD / SPR_VAL_OPR_SELECT_SVO list certificates, not their PD / operations: one row per
-    ''' SPR_ID (its first PD's or operation's) with, where asked, the count of its rows (N_ROWS) and their sum in the
-    ''' contract's currency (TOTAL_VALK the rows' VALK, TOTAL_SUMK their SUMK); none for the rows outside any certificate.</summary>
-    Private Shared Sub OnePerCertificate(rs As ResultSet)
+    ''' certificate (an SPD by PS_ID + SPR_ID, the 181-И card numbers them per UK; an SVO by SPR_ID, numbered per client), its
+    ''' first PD's or operation's, with, where asked, the count of its rows (N_ROWS) and their sum in the contract's currency
+    ''' (TOTAL_VALK the rows' VALK, TOTAL_SUMK their SUMK); none for the rows outside any certificate.</summary>
+    Private Shared Sub OnePerCertificate(rs As ResultSet, perUk As Boolean)
         Dim at = Function(c As String) rs.Columns.FindIndex(Function(x) x.Equals(c, StringComparison.OrdinalIgnoreCase))
-        Dim i = at("SPR_ID")
+        Dim i = at("SPR_ID"), u = If(perUk, at("PS_ID"), -1)
         If i < 0 Then Return
-        For Each g In rs.Rows.Where(Function(r) Not TypeOf r(i) Is DBNull).GroupBy(Function(r) Normal(r(i))).ToList()
+        Dim key = Function(r As Object()) If(u >= 0, Normal(r(u)) & "/", "") & Normal(r(i))
+        For Each g In rs.Rows.Where(Function(r) Not TypeOf r(i) Is DBNull).GroupBy(key).ToList()
             If at("N_ROWS") >= 0 Then g.First()(at("N_ROWS")) = g.Count()
             If at("TOTAL_VALK") >= 0 AndAlso at("VALK") >= 0 Then g.First()(at("TOTAL_VALK")) = g.First()(at("VALK"))
             If at("TOTAL_SUMK") >= 0 AndAlso at("SUMK") >= 0 Then g.First()(at("TOTAL_SUMK")) = g.Sum(Function(r) Amount(r(at("SUMK"))))
         Next
         Dim seen As New HashSet(Of String)
-        rs.Rows.RemoveAll(Function(r) TypeOf r(i) Is DBNull OrElse Not seen.Add(Normal(r(i))))
+        rs.Rows.RemoveAll(Function(r) TypeOf r(i) Is DBNull OrElse Not seen.Add(key(r)))
     End Sub
 
     ''' <summary>SPR_SELECT_BY_RESIDENT_ID (16.20, FrmStreamPrintSPR_138I): the client's certificates, one row per certificate
     ''' (its first PD's or operation's) for @SPR_TYPE 0 both kinds, 1 those of supporting documents (SPR_CONFIRM, «СПД», one
     ''' per UK and SPR_ID, with the UK's PS_ID and N_PS), 2 those of currency operations (SPR_VAL_OPR, «СВО», no UK number: the
-    ''' form prints them as such); @RESIDENT_ID and @PS_ID narrow both.</summary>
+    ''' form prints them as such); @RESIDENT_ID and @PS_ID narrow both; none for @RESIDENT_ID 0 (no client chosen yet).</summary>
     Private Function CertificatesOf(args As List(Of SqlArg)) As CallResult
         Dim passed = args.Where(Function(a) {"RESIDENT_ID", "PS_ID"}.Contains(a.Name.ToUpperInvariant())).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
         Dim kind = args.Where(Function(a) a.Name.Equals("SPR_TYPE", StringComparison.OrdinalIgnoreCase)).Select(Function(a) Normal(a.Value)).DefaultIfEmpty("0").First()
@@ -3363,7 +3365,7 @@ Public Class SqlStore
         rs.Columns.AddRange(procs("SPR_SELECT_BY_RESIDENT_ID").Sets(0))
         For Each k In {"1:SPR_CONFIRM:СПД", "2:SPR_VAL_OPR:СВО"}
             Dim f = k.Split(":"c), t As Table = Nothing, seen As New HashSet(Of String)
-            If (kind <> "0" AndAlso kind <> f(0)) OrElse Not tables.TryGetValue(f(1), t) Then Continue For
+            If (kind <> "0" AndAlso kind <> f(0)) OrElse Not tables.TryGetValue(f(1), t) OrElse (passed.ContainsKey("RESIDENT_ID") AndAlso Normal(passed("RESIDENT_ID")) = "0") Then Continue For
             For Each r In t.Rows.Where(Function(x) Not TypeOf Cell(x, "SPR_ID") Is DBNull AndAlso Matches(x, passed, t) AndAlso seen.Add(If(f(0) = "1", Normal(Cell(x, "PS_ID")), "") & "/" & Normal(Cell(x, "SPR_ID"))))
                 rs.Rows.Add(rs.Columns.Select(Function(c) If(c = "SPR_TYPE", CObj(f(2)), If(c = "N_PS" AndAlso f(0) = "2", DBNull.Value, Value(r, c)))).ToArray())
             Next

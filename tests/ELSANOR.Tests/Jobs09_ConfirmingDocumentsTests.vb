@@ -81,6 +81,15 @@ Public Class Jobs09_ConfirmingDocumentsTests
             frm = jobs.Open(Of FrmMDI_SPD)(MDI.MDIForm.SPD)
             DocumentJobs.Handler(frm, "SPDContextMenuFilter_ItemClicked", frm.SPDContextMenuFilter, New ToolStripItemClickedEventArgs(frm.menuFilterAll))
             Assert.Equal({spd}, Listed(frm.GridSPD, "SPR_ID"))
+
+            ' A second UK of the client with its SPD of the same number (the card numbers SPD per UK): a row of its own.
+            Dim ps2 = jobs.RegisterUK()
+            Assert.Equal(spd, CInt(jobs.Rows("SPR_CONFIRM_SELECT_BY_ID", "@PD_ID", jobs.AddDocument(ps2, "ГТД-8", "430", "978", "400")).Rows(0)("SPR_ID")))
+            frm = jobs.Open(Of FrmMDI_SPD)(MDI.MDIForm.SPD)
+            DocumentJobs.Handler(frm, "SPDContextMenuFilter_ItemClicked", frm.SPDContextMenuFilter, New ToolStripItemClickedEventArgs(frm.menuFilterAll))
+            Assert.Equal({Tuple.Create(ps, spd, 2, "840", 15D), Tuple.Create(ps2, spd, 1, "978", 400D)},
+                         CType(frm.GridSPD, DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) Tuple.Create(CInt(r.Cells("PS_ID").Value), CInt(r.Cells("SPR_ID").Value),
+                             CInt(r.Cells("N_ROWS").Value), CStr(r.Cells("TOTAL_VALK").Value).Trim(), CDec(r.Cells("TOTAL_SUMK").Value))).OrderBy(Function(t) t.Item1))
         End Using
     End Sub
 

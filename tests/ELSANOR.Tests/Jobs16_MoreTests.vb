@@ -139,13 +139,14 @@ Public Class Jobs16_MoreTests
         Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@PD_ID", "@RESIDENT_ID", client, "@PS_ID", uk, "@SPR_ID", 9, "@NPP", 1, "@KODD", "01_3",
                "@D_PRED", New Date(2026, 3, 10), "@D_DOC", New Date(2026, 3, 2), "@N_GTD", "10130010/020326/0000020", "@VALP", "840", "@SUMP", 20D,
                "@VALK", "840", "@SUMK", 20D, "@PRIZ_138", "2")
-        Dim kinds As New List(Of String)
+        Dim kinds As New List(Of String), atOpening = -1
         Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "svo_" & Guid.NewGuid().ToString("N"))
         Dim main = MainWindow()
         Try
             Using answers = New ModalAnswers() With {.Yes = True}
                 answers.Answer(Of FrmStreamPrintSPR_138I)(
                     Sub(f)
+                        atOpening = f.gridSPR.Rows.Count ' no client chosen yet: no certificates
                         f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(name)
                         f.chkSPR_First.Checked = True
                         ' «Справки о подтверждающих документах», «Справки о валютных операциях», then both, which are printed.
@@ -164,6 +165,7 @@ Public Class Jobs16_MoreTests
                 Run(main, "mnuStreamingPrintSPD_Click")
                 Assert.Contains(answers.Texts, Function(t) t.Contains("Потоковая печать документов выполнена"))
             End Using
+            Assert.Equal(0, atOpening)
             Assert.Equal({"СПД 9", "СВО 7, СВО 8", "СПД 9, СВО 7, СВО 8"}, kinds.ToArray())
             Assert.Equal({"SPD_7701000020_20260310_26030020_1000_0000_1_1_9.pdf", "SVO_7701000020_20260306_7.pdf", "SVO_7701000020_20260306_8.pdf"},
                          IO.Directory.GetFiles(folder).Select(Function(f) IO.Path.GetFileName(f)).OrderBy(Function(f) f, StringComparer.Ordinal).ToArray())
