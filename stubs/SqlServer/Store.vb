@@ -2402,10 +2402,10 @@ Public Class SqlStore
             rules.Add(Function(r) Not done.Contains(Normal(Cell(r, "PS_ID"))))
         End If
         ' RESIDENTS_SELECT @GROUP_ID (the main window's «Группа») the group's members (-1, the standard group: all), so the
-        ' rows of the group's clients of the search's FIND_* (clients, contracts, UK, PD, payments) and of a check report (by
-        ' RESIDENT_ID; NULL: all); RESIDENTS_GROUP_SELECT_BY_RESIDENT_ID (the client card's groups) the groups of @RESIDENT_ID:
-        ' by RESIDENTS_GROUPS.
-        If name = "RESIDENTS_SELECT" OrElse name.StartsWith("FIND_") OrElse name = "RESIDENTS_GROUP_SELECT_BY_RESIDENT_ID" OrElse CheckReports.Contains(name) Then
+        ' rows of the group's clients of the search's FIND_* (clients, contracts, UK, PD, payments), of a check report and of
+        ' the 173-FZ warnings' CRP_WARNING_173_19_1_* (by RESIDENT_ID; NULL: all); RESIDENTS_GROUP_SELECT_BY_RESIDENT_ID (the
+        ' client card's groups) the groups of @RESIDENT_ID: by RESIDENTS_GROUPS.
+        If name = "RESIDENTS_SELECT" OrElse name.StartsWith("FIND_") OrElse name = "RESIDENTS_GROUP_SELECT_BY_RESIDENT_ID" OrElse CheckReports.Contains(name) OrElse name.StartsWith("CRP_WARNING_173_19_1_") Then
             Dim own = name = "RESIDENTS_GROUP_SELECT_BY_RESIDENT_ID"
             Dim by = If(own, "RESIDENT_ID", "GROUP_ID"), listed = If(own, "GROUP_ID", "RESIDENT_ID")
             Dim v = take(by), members As Table = Nothing

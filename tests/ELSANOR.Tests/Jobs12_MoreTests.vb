@@ -105,14 +105,21 @@ Public Class Jobs12_MoreTests
     ' 12.2 Предупреждение нарушений → 173-ФЗ ст. 19 ч. 1: «Найти» lists the chosen client's UK and «Печать» hands the
     ' warning report of item 1 with those rows to the viewer. With all four norms ticked, items 2 (a contract's UK) and
     ' 3 (a credit agreement's UK: principal and interest) list their UK too, with no blank lines; their reports likewise.
+    ' A group of the client chosen instead («< все >» clients) lists the same UK, not those of a client outside it.
     <Fact>
     Public Sub Warning173_ShowsTheClientsUkInTheReport()
         Dim name = "ООО «Ожидание " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
         Dim ids = NewClientWithUk(name, "12020001/1481/0000/2/1")
         ' A credit agreement's UK of the client, as the credit UK card (FrmUK_Credit) adds it.
         Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", ids(0), "@NAMEB_OFORM", "АО «Банк»", "@D_PS", New Date(2026, 2, 2), "@N_PS", "12020002/1481/0000/6/1", "@NAMER", name)
+        NewClientWithUk(name.Replace("Ожидание", "Вне группы"), "12020003/1481/0000/2/1")
+        ' The group of the client as the group editor (FrmEDIT_GROUP) saves it.
+        Dim group = "Предупреждение " & name
+        Dim groupId = Insert(db.ConnectionString(), "RESIDENTS_GROUP_INSERT", "@GROUP_ID", "@UID", BCCAS.Current.User.UID, "@GROUP_NAME", group,
+                             "@GROUP_DESCRIPTION", DBNull.Value, "@GROUP_PUBLIC", 1, "@GROUP_CONTROL", 0, "@GROUP_RESIDENTS", 0)
+        Rows(db.ConnectionString(), "RESIDENTS_GROUPS_INSERT", "@GROUP_ID", groupId, "@RESIDENT_ID", ids(0))
         Dim first As Object = Nothing, last As Object = Nothing
-        Dim firstRows As List(Of String) = Nothing, lastRows As List(Of String) = Nothing, listed As List(Of String) = Nothing
+        Dim firstRows As List(Of String) = Nothing, lastRows As List(Of String) = Nothing, listed As List(Of String) = Nothing, byGroup As List(Of String) = Nothing
         Dim main = MainWindow()
         Try
             Using answers = New ModalAnswers().Answer(Of FrmWARN_173_19_1)(
@@ -134,6 +141,9 @@ Public Class Jobs12_MoreTests
                     f.btnPrint.PerformClick()
                     last = Jobs12_ToDoTests.ShownReport().ReportSource
                     lastRows = ReportRows().Select(Function(r) CStr(r("N_PS"))).ToList()
+                    f.cmbGroups.SelectedIndex = f.cmbGroups.FindStringExact(group)
+                    f.btnFilter.PerformClick()
+                    byGroup = f.grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) If(r.Cells("N_PS").Value, "").ToString().Trim()).OrderBy(Function(x) x).ToList()
                 End Sub)
                 Run(main, "mnuWarn_173_19_1_Click")
             End Using
@@ -142,6 +152,7 @@ Public Class Jobs12_MoreTests
             Assert.Equal({"12020001/1481/0000/2/1", "12020001/1481/0000/2/1", "12020002/1481/0000/6/1", "12020002/1481/0000/6/1", "12020002/1481/0000/6/1"}, listed)
             Assert.IsType(Of WARN_173_19_1_3_PROC)(last)
             Assert.Equal({"12020002/1481/0000/6/1"}, lastRows)
+            Assert.Equal(listed, byGroup)
         Finally
             Jobs12_ToDoTests.CloseViewers()
             CloseMainWindow()
