@@ -2450,6 +2450,12 @@ Public Class SqlStore
             Dim kinds = take("VID_KONTR")
             If kinds IsNot Nothing AndAlso kinds <> "0" Then rules.Add(Function(r) KindOf(r) <> "" AndAlso kinds.Contains(KindOf(r)))
         End If
+        ' The journals of letters and notices (UVED_*_LOG_SELECT) by «Действия» (@TYPE): 1 the notices printed (PRINT_FLAG 1),
+        ' 2 those written to a file (FILE_FLAG 1), as their generators log them.
+        If name.StartsWith("UVED_") AndAlso name.EndsWith("_LOG_SELECT") Then
+            Dim done = take("TYPE")
+            If done = "1" OrElse done = "2" Then rules.Add(Function(r) Normal(Cell(r, If(done = "1", "PRINT_FLAG", "FILE_FLAG"))) = "1")
+        End If
         ' VIDOP_SELECT @TYPE (Read_VIDOP_DS_2): 1 the operation codes used in payments under contracts, 2 under credit agreements,
         ' leaving out those whose flag the codes' tuner (FrmTunerVIDOP: KODOP_FOR_KONTRAKT, KODOP_FOR_KREDIT) removed; 0 all.
         If name = "VIDOP_SELECT" Then

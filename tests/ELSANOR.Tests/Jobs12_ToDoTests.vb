@@ -77,7 +77,8 @@ Public Class Jobs12_ToDoTests
     End Sub
 
     ' 12.23 Журнал формирования уведомлений: the journal lists the generated notices (with the actions done, the user who
-    ' made it and the payment's number, date and reference) and the user among its users; «Удалить все» clears them.
+    ' made it and the payment's number, date and reference) and the user among its users; «Действия» «ПЕЧАТЬ НА ПРИНТЕР»
+    ' lists the notice printed, «ЗАПИСЬ В ФАЙЛ» the one written to a file; «Удалить все» clears them.
     <Fact>
     Public Sub NoticeJournal_ListsAndDeletesAll()
         ' A notice of a client's payment (client and payment as their cards save them), logged as the notice generator
@@ -87,8 +88,12 @@ Public Class Jobs12_ToDoTests
                              "@VALP", "643", "@SUMP", 100D, "@D_REFER", Date.Today, "@N_REFER", "ПП-1", "@PRIZ_138", "2")
         Rows(db.ConnectionString(), "UVED_RUB_LOG_INSERT", "@RESIDENT_ID", client, "@OPL_ID", payment, "@UID", BCCAS.Current.User.UID,
              "@PRINT_FLAG", 1, "@FILE_FLAG", DBNull.Value, "@FILE_NAME", "uved.doc", "@RC", 0)
+        Dim filed = Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@NPP", 2, "@DIRECTION", 1, "@KODOP", "10100",
+                           "@VALP", "643", "@SUMP", 200D, "@D_REFER", Date.Today, "@N_REFER", "ПП-3", "@PRIZ_138", "2")
+        Rows(db.ConnectionString(), "UVED_RUB_LOG_INSERT", "@RESIDENT_ID", client, "@OPL_ID", filed, "@UID", BCCAS.Current.User.UID,
+             "@PRINT_FLAG", DBNull.Value, "@FILE_FLAG", 1, "@FILE_NAME", "uved_file.doc", "@RC", 0)
         Dim listed = -1
-        Dim users As String() = Nothing, shown As String() = Nothing
+        Dim users As String() = Nothing, shown As String() = Nothing, byAction As New List(Of Integer())
         Dim main = MainWindow()
         Using answers = New ModalAnswers().Answer(Of FrmUVED_RUB_LOG)(
             Sub(f)
@@ -96,6 +101,11 @@ Public Class Jobs12_ToDoTests
                 Dim row = f.GridDoc.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("OPL_ID").Value) = payment)
                 shown = {"TYPE_DOING", "UID_NAME", "NPP", "D_REFER", "N_REFER"}.Select(Function(c) row.Cells(c).FormattedValue.ToString().Trim()).ToArray()
                 users = f.cmbUSER.Items.Cast(Of Object).Select(Function(x) x.ToString()).ToArray()
+                For Each action In {1, 2, 0}
+                    f.cmbTypeDoing.SelectedIndex = action
+                    f.BtnFilter.PerformClick()
+                    byAction.Add(f.GridDoc.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("OPL_ID").Value)).ToArray())
+                Next
                 f.BtnDelAll.PerformClick()
             End Sub)
             answers.Yes = True
@@ -106,8 +116,11 @@ Public Class Jobs12_ToDoTests
             End Try
             Assert.Contains(answers.Texts, Function(t) t.Contains("Вы действительно хотите удалить все строки"))
         End Using
-        Assert.Equal(1, listed)
+        Assert.Equal(2, listed)
         Assert.Equal({"Печать на принтер", "Пользователь", "1", Date.Today.ToString("dd.MM.yyyy"), "ПП-1"}, shown)
+        Assert.Equal({payment}, byAction(0))
+        Assert.Equal({filed}, byAction(1))
+        Assert.Equal(2, byAction(2).Length)
         Assert.Equal({"< все >", "Пользователь"}, users)
         Assert.Equal(0, Rows(db.ConnectionString(), "UVED_RUB_LOG_SELECT").Rows.Count)
     End Sub
