@@ -299,6 +299,13 @@ Public Class SqlStore
                     For Each kv In passed
                         If Not IsStatus(kv.Key) Then current(kv.Key) = Typed(kv.Key, kv.Value)
                     Next
+                    ' A key of parts led by the bank (a bank's month: F664_TUNER's balance of a currency and account type) is given
+                    ' whole by the caller: one already kept is a duplicate (RC 30, FrmTuner664D's «Дублирование информации»).
+                    If key IsNot Nothing AndAlso key.StartsWith("BANK_ID+") AndAlso t.Rows.Any(Function(r) IsKeyRow(r, passed, key)) Then
+                        Dim duplicate = StatusAnswer(30)
+                        duplicate.Status = 30
+                        Return duplicate
+                    End If
                     ' A key of parts hands out its first part; led by the bank (a bank's month), the caller gives it whole.
                     If key IsNot Nothing AndAlso key.Contains("+") Then key = If(key.StartsWith("BANK_ID+"), Nothing, key.Split("+"c)(0))
                     If key IsNot Nothing Then

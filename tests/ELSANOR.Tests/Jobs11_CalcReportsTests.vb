@@ -386,12 +386,12 @@ Public Class Jobs11_CalcReportsTests
     ' 11.4 0409664 opening balances: the balances form for a month with none yet (as «Заполнить остатки на начало
     ' отчётного периода» of the 0409664 forms opens it), «Добавить» a currency's balance; it is saved for that month
     ' and listed. A second currency added, then «Изменить» on it and «Удалить» on the first: only the row chosen changes
-    ' or goes.
+    ' or goes. The first currency added again (no account type either) is refused as a duplicate.
     <Fact>
     Public Sub F664OpeningBalances_AddsTheCurrencysBalanceForTheMonth()
         Dim listed = -1
         Dim main = MainWindow()
-        Dim entered = {"756", "2500", "826", "300", Nothing, "350"}, n = 0
+        Dim entered = {"756", "2500", "826", "300", Nothing, "350", "826", "999"}, n = 0
         Dim choose = Sub(kval As String) FrmTuner664.FGrid.CurrentRowIndex = Enumerable.Range(0, Count_664_TUNER).Single(Function(i) FrmTuner664.FGrid.Item(i, 0).ToString().Trim() = kval)
         Using answers = New ModalAnswers() With {.Yes = True}
             answers.Answer(Of FrmTuner664)(
@@ -403,6 +403,7 @@ Public Class Jobs11_CalcReportsTests
                     f.btnEdit.PerformClick()
                     choose("756")
                     f.btnDel.PerformClick()
+                    f.btnAdd.PerformClick()
                 End Sub).
             Answer(Of FrmTuner664D)(
                 Sub(f)
@@ -420,8 +421,8 @@ Public Class Jobs11_CalcReportsTests
             Finally
                 CloseMainWindow()
             End Try
-            Assert.True(answers.Texts.Count = 5 AndAlso answers.Texts(0).Contains("Информация добавлена в базу данных") AndAlso answers.Texts(2).Contains("Изменения внесены в базу данных") AndAlso
-                        answers.Texts(4).Contains("Изменения внесены в базу данных"), String.Join(" | ", answers.Texts))
+            Assert.True(answers.Texts.Count = 6 AndAlso answers.Texts(0).Contains("Информация добавлена в базу данных") AndAlso answers.Texts(2).Contains("Изменения внесены в базу данных") AndAlso
+                        answers.Texts(4).Contains("Изменения внесены в базу данных") AndAlso answers.Texts(5).Contains("Дублирование информации"), String.Join(" | ", answers.Texts))
         End Using
         Dim saved = Rows(db.ConnectionString(), "F664_TUNER_SELECT", "@YEAR", "2019", "@MONTH", "03").Rows.Cast(Of DataRow)().Where(Function(r) CStr(r("KVAL")) = "756" OrElse CStr(r("KVAL")) = "826").ToList()
         Assert.Equal({"826 350"}, saved.Select(Function(r) CStr(r("KVAL")) & " " & Convert.ToDecimal(r("REST_BEGIN")).ToString("0")))
