@@ -299,6 +299,13 @@ Public Class SqlStore
                     For Each kv In passed
                         If Not IsStatus(kv.Key) Then current(kv.Key) = Typed(kv.Key, kv.Value)
                     Next
+                    ' A key of parts led by the bank (a bank's month: F664_TUNER's balance of a currency and account type) is given
+                    ' whole by the caller: one already kept is a duplicate (RC 30, FrmTuner664D's «Дублирование информации»).
+                    If key IsNot Nothing AndAlso key.StartsWith("BANK_ID+") AndAlso t.Rows.Any(Function(r) IsKeyRow(r, passed, key)) Then
+                        Dim duplicate = StatusAnswer(30)
+                        duplicate.Status = 30
+                        Return duplicate
+                    End If
                     ' A key of parts hands out its first part; led by the bank (a bank's month), the caller gives it whole.
                     If key IsNot Nothing AndAlso key.Contains("+") Then key = If(key.StartsWith("BANK_ID+"), Nothing, key.Split("+"c)(0))
                     If key IsNot Nothing Then
@@ -2402,10 +2409,10 @@ Public Class SqlStore
             rules.Add(Function(r) Not done.Contains(Normal(Cell(r, "PS_ID"))))
         End If
         ' RESIDENTS_SELECT @GROUP_ID (the main window's «Группа») the group's members (-1, the standard group: all), so the
-        ' rows of the group's clients of the search's FIND_* (clients, contracts, UK, PD, payments) and of a check report (by
-        ' RESIDENT_ID; NULL: all); RESIDENTS_GROUP_SELECT_BY_RESIDENT_ID (the client card's groups) the groups of @RESIDENT_ID:
-        ' by RESIDENTS_GROUPS.
-        If name = "RESIDENTS_SELECT" OrElse name.StartsWith("FIND_") OrElse name = "RESIDENTS_GROUP_SELECT_BY_RESIDENT_ID" OrElse CheckReports.Contains(name) Then
+        ' rows of the group's clients of the search's FIND_* (clients, contracts, UK, PD, payments), of a check report and of
+        ' the 173-FZ warnings' CRP_WARNING_173_19_1_* (by RESIDENT_ID; NULL: all); RESIDENTS_GROUP_SELECT_BY_RESIDENT_ID (the
+        ' client card's groups) the groups of @RESIDENT_ID: by RESIDENTS_GROUPS.
+        If name = "RESIDENTS_SELECT" OrElse name.StartsWith("FIND_") OrElse name = "RESIDENTS_GROUP_SELECT_BY_RESIDENT_ID" OrElse CheckReports.Contains(name) OrElse name.StartsWith("CRP_WARNING_173_19_1_") Then
             Dim own = name = "RESIDENTS_GROUP_SELECT_BY_RESIDENT_ID"
             Dim by = If(own, "RESIDENT_ID", "GROUP_ID"), listed = If(own, "GROUP_ID", "RESIDENT_ID")
             Dim v = take(by), members As Table = Nothing
@@ -2449,6 +2456,12 @@ Public Class SqlStore
         If name = "DOGOVOR_SELECT_LAST_NPP" OrElse name = "OPLATA_SELECT_181" OrElse name = "SPR_CONFIRM_SELECT_PD_181I" OrElse CheckReports.Contains(name) Then
             Dim kinds = take("VID_KONTR")
             If kinds IsNot Nothing AndAlso kinds <> "0" Then rules.Add(Function(r) KindOf(r) <> "" AndAlso kinds.Contains(KindOf(r)))
+        End If
+        ' The journals of letters and notices (UVED_*_LOG_SELECT) by «Действия» (@TYPE): 1 the notices printed (PRINT_FLAG 1),
+        ' 2 those written to a file (FILE_FLAG 1), as their generators log them.
+        If name.StartsWith("UVED_") AndAlso name.EndsWith("_LOG_SELECT") Then
+            Dim done = take("TYPE")
+            If done = "1" OrElse done = "2" Then rules.Add(Function(r) Normal(Cell(r, If(done = "1", "PRINT_FLAG", "FILE_FLAG"))) = "1")
         End If
         ' VIDOP_SELECT @TYPE (Read_VIDOP_DS_2): 1 the operation codes used in payments under contracts, 2 under credit agreements,
         ' leaving out those whose flag the codes' tuner (FrmTunerVIDOP: KODOP_FOR_KONTRAKT, KODOP_FOR_KREDIT) removed; 0 all.
