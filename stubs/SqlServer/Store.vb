@@ -208,6 +208,8 @@ Public Class SqlStore
                 Next
             End If
             If fns Then passed = passed.ToDictionary(Function(kv) If(FnsReceipt.Contains(kv.Key.ToUpperInvariant()), kv.Key & "_FNS", kv.Key), Function(kv) kv.Value, StringComparer.OrdinalIgnoreCase)
+            ' A change of the FNS receipt is stamped with its time and the @UID who made it (DKOR_FNS, UID_FNS; its name UID_FNS_NAME).
+            If fns AndAlso passed.ContainsKey("UID") Then passed("DKOR_FNS") = Now : passed("UID_FNS") = passed("UID")
             ' A header of the journals' «Детализация» (*_SELECT_BY_FILE_ID) gets its archive as @FILE: its FILE_ID.
             If name.EndsWith("_SELECT_BY_FILE_ID") AndAlso passed.ContainsKey("FILE") Then passed("FILE_ID") = passed("FILE")
             ' PS_UK_CONVERT brings back to 138-И (@PRIZ_138 1) only a contract registered before 01.03.2018; a later one: return 30.
@@ -251,6 +253,11 @@ Public Class SqlStore
             If tableName <> "" Then keys.TryGetValue(tableName, key)
             ' A change whose line names its own key (a receipt finds its archive by file name) looks the row up by it.
             If info.Key <> "" AndAlso verb <> "INSERT" Then key = info.Key
+            ' A key passed under another name (KEY=PARAMETER: a receipt names its e-copy's ND by @ES) is the key.
+            If key IsNot Nothing AndAlso key.Contains("=") Then
+                If passed.ContainsKey(key.Split("="c)(1)) Then passed(key.Split("="c)(0)) = passed(key.Split("="c)(1)) : passed.Remove(key.Split("="c)(1))
+                key = key.Split("="c)(0)
+            End If
             Dim t As Table = Nothing
             If tableName <> "" AndAlso Not tables.TryGetValue(tableName, t) Then t = New Table()
             ' SPR_CONFIRM_INSERT_FROM_STAT (14.7), _FROM_GTD (14.1): a statistical form (a DT) changes its UK's PD of the same
@@ -373,7 +380,6 @@ Public Class SqlStore
             End Select
 
             If current IsNot Nothing AndAlso verb <> "SELECT" AndAlso verb <> "SEL" Then Audit(tableName, verb, current, passed)
-            If name.StartsWith("P788_") AndAlso (name.EndsWith("_ARJ_SELECT") OrElse name.EndsWith("_ARJ_DETAILS_SELECT_BY_FILE_ID")) AndAlso selected IsNot Nothing Then ArchiveJournal788(name, res.Sets(0), selected)
             If name = "LOG_IN_OUT_SELECT" AndAlso res.Sets.Count > 0 Then CodeNames(res.Sets(0))
             If name = "XML_VBK_ZAPROS_DFMVK_SELECT" AndAlso selected IsNot Nothing Then VbkRequestArchiveStatus(res.Sets(0), selected, passed)
             If (name = "SPR_CONFIRM_SELECT_SPD" OrElse name = "SPR_VAL_OPR_SELECT_SVO") AndAlso res.Sets.Count > 0 Then OnePerCertificate(res.Sets(0))
@@ -388,6 +394,7 @@ Public Class SqlStore
             End If
             If (name = "U4512_LIST_ECVT" OrElse name = "U4512_LIST_ECKR") AndAlso res.Sets.Count > 0 Then CopyExtensions(res.Sets(0))
             If name.EndsWith("_DETAILS_SELECT_WITH_KVIT_FNS") AndAlso res.Sets.Count > 0 Then MessagesWithArchive(name, res.Sets(0), passed)
+            If selected IsNot Nothing Then ArchiveJournal(name, res.Sets(0))
 
             ' Every other result set, and every set of the other verbs, is one row of the status answer.
             Dim firstExtra = If(verb = "SELECT" OrElse verb = "SEL", 1, 0)
@@ -449,7 +456,7 @@ Public Class SqlStore
 
     ''' <summary>A column the selecting procedures compute, not stored: the days left to D_END (KOL_DAY, 0 without
     ''' one), the user's mark PR_SELECT (1 for a UK marked for a report in TUNER_REPORTS) or MARK, SELECT_FLAG (False, none ticked), the sum of a PD or payment distributed (SUMK_RASP, onto
-    ''' refunds SUMK_RASP_VOZV, both SUMK_RASP_ALL) and left (SUMK_OSTATOK), whether a contract is free for a new UK (PR_READY_SELECT) and its last addendum (PR_LAST), a foreign account's last FNS query (ES_D_CREATE, FNS_REPLY_TYPE), a notice journal's row its maker, actions and payment; any other as Joined answers it.</summary>
+    ''' refunds SUMK_RASP_VOZV, both SUMK_RASP_ALL) and left (SUMK_OSTATOK), whether a contract is free for a new UK (PR_READY_SELECT) and its last addendum (PR_LAST), a foreign account's last FNS query (ES_D_CREATE, FNS_REPLY_TYPE), a notice journal's row its maker, actions and payment, an FNS receipt's its changer's name (UID_FNS_NAME); any other as Joined answers it.</summary>
     Private Function Computed(column As String, r As Dictionary(Of String, Object)) As Object
         Select Case column.ToUpperInvariant()
             Case "SUMK_RASP", "SUMK_RASP_PD"
@@ -487,6 +494,8 @@ Public Class SqlStore
                     Dim done = {If(Normal(Cell(r, "PRINT_FLAG")) = "1", "Печать на принтер", ""), If(Normal(Cell(r, "FILE_FLAG")) = "1", "Запись в файл", "")}.Where(Function(x) x <> "")
                     Return If(done.Any(), CObj(String.Join(", ", done)), DBNull.Value)
                 End If
+            Case "UID_FNS_NAME"
+                Return Lookup("USERS", "UID", Cell(r, "UID_FNS"), "NAME")
             Case "ES_D_CREATE", "FNS_REPLY_TYPE"
                 ' A foreign account's last query to the FNS (PR211 of its SCHET_ID): when it was made and the reply to it.
                 Dim queries As Table = Nothing
@@ -2964,30 +2973,43 @@ Public Class SqlStore
         Next
     End Sub
 
-    ''' <summary>The 788-П archive journals (P788_QUERY_ARJ_SELECT, P788_ES_ARJ_SELECT): each archive's count of its
-    ''' messages (its rows of the _DETAILS table by FILE_ID), of those sent (STATUS_CHECK NULL), accepted (0) and refused
-    ''' (1); their details (_DETAILS_SELECT_BY_FILE_ID): the status as the details window's combo names it.</summary>
-    Private Sub ArchiveJournal788(name As String, rs As ResultSet, selected As List(Of Dictionary(Of String, Object)))
-        Dim query = name.StartsWith("P788_QUERY_")
-        Dim status = Function(r As Dictionary(Of String, Object)) If(TypeOf Cell(r, "STATUS_CHECK") Is DBNull, "", Normal(Cell(r, "STATUS_CHECK")))
-        If name.EndsWith("_BY_FILE_ID") Then
-            Dim names As New Dictionary(Of String, String) From {
-                {"", If(query, "Отправлено (ожидается ЭС / Уведомление)", "Отправлено (ожидает квитанции о принятии/непринятии)")},
-                {"1", If(query, "Получено Уведомление", "Получена квитанция о непринятии")}, {"0", If(query, "Получено ЭС", "Получена квитанция о принятии")}}
-            For i = 0 To selected.Count - 1
-                If names.ContainsKey(status(selected(i))) Then rs.Rows(i)(rs.Columns.IndexOf("STATUS_CHECK_DESCR")) = names(status(selected(i)))
+    ''' <summary>A status column's names by its code (blank: NULL, *: any other), as the windows' own lists name them: an
+    ''' archive's (the journals' combos, Frm4512U_ESVT_JOURNAL.vb:59-62, Frm788P_ZAPROS_JOURNAL.vb:81-84,
+    ''' Frm4498U_ARHOS_JOURNAL.vb:68-70), a 4498-У message's (Frm4498U_ARHOS_JOURNAL_DETAILS.vb:46-47: any receipt the second),
+    ''' a 788-П message's (its details' combos) and an FNS receipt's (Frm4512U_ESVT_JOURNAL_KVIT_RECEIVE.vb:657). Keyed by the
+    ''' name column, or by a part of the procedure's name and the column.</summary>
+    Private Shared ReadOnly StatusNames As New Dictionary(Of String, String) From {
+        {"PR_KVITOK_NAME", "PR_KVITOK|=Отправлен|0=Отправлен|1=Принят|2=Не принят"},
+        {"KVIT_REZ_ARH_DESCR", "KVIT_REZ_ARH|=Отправлен|0=Отправлен|1=Принят|2=Не принят"},
+        {"KVIT_REZ_ES_DESCR", "KVIT_REZ_ES|=Отправлено, ожидает ИЭС о принятии ( об отказе в принятии )|*=Получено ИЭС о принятии ( об отказе в принятии )"},
+        {"P788_QUERY_ARJ_DETAILS_ STATUS_CHECK_DESCR", "STATUS_CHECK|=Отправлено (ожидается ЭС / Уведомление)|1=Получено Уведомление|0=Получено ЭС"},
+        {"P788_ES_ARJ_DETAILS_ STATUS_CHECK_DESCR", "STATUS_CHECK|=Отправлено (ожидает квитанции о принятии/непринятии)|1=Получена квитанция о непринятии|0=Получена квитанция о принятии"},
+        {"_WITH_KVIT_FNS STATUS_CHECK_DESCR", "STATUS_CHECK|0=Квитанция получена из ФНС России"}}
+
+    ''' <summary>The exchange journals (4512-У, 788-П, 4498-У) and their details: a status column answered by its name
+    ''' (StatusNames); an archive journal (U4512_*_SELECT, P788_*_ARJ_SELECT) counts each archive's messages (its rows of the
+    ''' _DETAILS table by FILE_ID): all (COUNT_PS, COUNT_EC, COUNT_ES), sent (_SEND: STATUS_CHECK NULL), accepted (_ACSEPT: 0)
+    ''' and refused (_ERROR: 1), and tells whether one was refused (STATUS_CHECK_DESCR «Есть», else «Нет»).</summary>
+    Private Sub ArchiveJournal(name As String, rs As ResultSet)
+        Dim status = Function(v As Object) If(TypeOf v Is DBNull, "", Normal(v))
+        For Each entry In StatusNames.Where(Function(x) x.Key.Split(" "c).Length = 1 OrElse name.Contains(x.Key.Split(" "c)(0)))
+            Dim spec = entry.Value.Split("|"c), column = rs.Columns.IndexOf(entry.Key.Split(" "c).Last()), code = rs.Columns.IndexOf(spec(0))
+            If column < 0 OrElse code < 0 Then Continue For
+            For Each row In rs.Rows
+                Dim named = spec.Skip(1).FirstOrDefault(Function(x) x.Split("="c)(0) = status(row(code)) OrElse (x.StartsWith("*=") AndAlso status(row(code)) <> ""))
+                If named IsNot Nothing Then row(column) = named.Substring(named.IndexOf("="c) + 1)
             Next
-            Return
-        End If
-        Dim details As Table = Nothing
-        If Not tables.TryGetValue(If(query, "P788_QUERY_ARJ_DETAILS", "P788_ES_ARJ_DETAILS"), details) Then details = New Table()
-        For i = 0 To selected.Count - 1
-            Dim file = Normal(Cell(selected(i), "FILE_ID"))
-            Dim own = details.Rows.Where(Function(d) Normal(Cell(d, "FILE_ID")) = file).ToList()
-            For Each c In {"COUNT_ES|*", "COUNT_ES_SEND|", "COUNT_ES_ACSEPT|0", "COUNT_ES_ERROR|1"}
-                Dim p = c.Split("|"c)
-                rs.Rows(i)(rs.Columns.IndexOf(p(0))) = own.Where(Function(d) p(1) = "*" OrElse status(d) = p(1)).Count()
+        Next
+        Dim details As Table = Nothing, file = rs.Columns.IndexOf("FILE_ID")
+        If Not (name.StartsWith("U4512_") OrElse name.StartsWith("P788_")) OrElse Not name.EndsWith("_SELECT") OrElse file < 0 Then Return
+        If Not tables.TryGetValue(name.Substring(0, name.Length - "_SELECT".Length) & "_DETAILS", details) Then details = New Table()
+        For Each row In rs.Rows
+            Dim own = details.Rows.Where(Function(d) Normal(Cell(d, "FILE_ID")) = Normal(row(file))).ToList()
+            For Each c In rs.Columns.Where(Function(x) x.StartsWith("COUNT_")).ToList()
+                Dim wanted = If(c.EndsWith("_SEND"), "", If(c.EndsWith("_ACSEPT"), "0", If(c.EndsWith("_ERROR"), "1", "*")))
+                row(rs.Columns.IndexOf(c)) = own.Where(Function(d) wanted = "*" OrElse status(Cell(d, "STATUS_CHECK")) = wanted).Count()
             Next
+            If rs.Columns.Contains("STATUS_CHECK_DESCR") Then row(rs.Columns.IndexOf("STATUS_CHECK_DESCR")) = If(own.Any(Function(d) status(Cell(d, "STATUS_CHECK")) = "1"), "Есть", "Нет")
         Next
     End Sub
 

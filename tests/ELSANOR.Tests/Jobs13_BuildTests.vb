@@ -613,9 +613,10 @@ Public Class Jobs13_BuildTests
     ' 13.25 4498-У → Формирование ЭС и архивных файлов: the decade's violation not yet sent goes into a new archive that the
     ' database registers with its message: the message is written under its name into the day's folder, declared utf-8,
     ' packed into the registered archive in the archive folder, and the protocol lists the violation with its counts.
-    ' 13.26 Журнал регистрации архивных файлов ЭС then lists that archive; «Прием ИЭС» stores the CB's IES on it, and the
-    ' archive is deleted; before, its «Детализация» lists the archive's message with its violation («Всего ЭС» 1), number,
-    ' date and time made; «Удалить информацию ИЭС» clears the stored IES (its file, date, status, operator).
+    ' 13.26 Журнал регистрации архивных файлов ЭС then lists that archive; «Прием ИЭС» stores the CB's IES on it (the status
+    ' named), and the archive is deleted; before, its «Детализация» lists the archive's message with its violation («Всего
+    ' ЭС» 1), number, date and time made, status named; «Удалить информацию ИЭС» clears the stored IES (its file, date,
+    ' status, operator).
     <Fact>
     Public Sub ViolationsMessage_WritesTheMessageAndPacksItIntoTheArchive()
         ReadBCCASSET()
@@ -688,13 +689,13 @@ Public Class Jobs13_BuildTests
                         f.btnKVITOK.PerformClick()
                         stored = Rows(db.ConnectionString(), "U4498_ARHOS_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CInt(r("ARJ_ID")) = id)
                         grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells("ARJ_ID").Value) = id).Cells("ARJ_FILENAME")
-                        countOs = grid.CurrentRow.Cells("COUNT_OS").Value
+                        countOs = grid.CurrentRow.Cells("COUNT_OS").Value & "|" & grid.CurrentRow.Cells("KVIT_REZ_ARH_DESCR").Value
                         f.btnEdit.PerformClick()
                     End Sub).
                 Answer(Of Frm4498U_ARHOS_JOURNAL_DETAILS)(
                     Sub(f) messagesShown.AddRange(CType(f.GridDoc, DataGridView).Rows.Cast(Of DataGridViewRow).Select(
-                        Function(r) String.Format("{0} {1} {2} {3:dd.MM.yyyy} {4:dd.MM.yyyy HH:mm:ss}", r.Cells("OS_FILENAME").Value, r.Cells("VIOLATIONS_COUNT").Value,
-                                                  r.Cells("NUM_OS").Value, r.Cells("DATE_OS").Value, r.Cells("OS_D_MAKE").Value))))
+                        Function(r) String.Format("{0} {1} {2} {3:dd.MM.yyyy} {4:dd.MM.yyyy HH:mm:ss} {5}", r.Cells("OS_FILENAME").Value, r.Cells("VIOLATIONS_COUNT").Value,
+                                                  r.Cells("NUM_OS").Value, r.Cells("DATE_OS").Value, r.Cells("OS_D_MAKE").Value, r.Cells("KVIT_REZ_ES_DESCR").Value))))
                 answers.Yes = True
                 Run(main, "mnuARH_ES_Journal_Click")
                 Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("Ошибка"))
@@ -717,9 +718,9 @@ Public Class Jobs13_BuildTests
             CloseMainWindow()
         End Try
         Assert.Contains(arj, listed)
-        Assert.Equal({String.Format("{0} 1 {1} {2:dd.MM.yyyy} {3:dd.MM.yyyy HH:mm:ss}", osName, archive("NUM_ARJ"), archive("DATE_F"), archive("ARJ_D_CREATE"))}, messagesShown)
+        Assert.Equal({String.Format("{0} 1 {1} {2:dd.MM.yyyy} {3:dd.MM.yyyy HH:mm:ss} Отправлено, ожидает ИЭС о принятии ( об отказе в принятии )", osName, archive("NUM_ARJ"), archive("DATE_F"), archive("ARJ_D_CREATE"))}, messagesShown)
         Assert.Equal("|||||", cleared)
-        Assert.Equal(1, CInt(countOs))
+        Assert.Equal("1|Не принят", countOs)
         Assert.Equal({"2", "Петров", "UV_1.xml"}, {stored("KVIT_REZ_ARH").ToString(), stored("KVIT_OPER").ToString(), stored("KVIT_FILENAME").ToString()})
         Assert.DoesNotContain(Rows(db.ConnectionString(), "U4498_ARHOS_SELECT").Rows.Cast(Of DataRow), Function(r) CInt(r("ARJ_ID")) = id)
     End Sub

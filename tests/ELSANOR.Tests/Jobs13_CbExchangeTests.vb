@@ -78,17 +78,19 @@ Public Class Jobs13_CbExchangeTests
     End Sub
 
     ' 13.3 4512-У → ЭСВТ → Журнал регистрации архивных файлов: the registered archive is listed; marked «Принят» with
-    ' the CB's notice file, which is stored with it. (13.7, 13.11, 13.15 and the 788-П journals 13.31, 13.35 take
-    ' the same path.)
+    ' the CB's notice file, which is stored with it, and shown with its status by name and its message counted. (13.7,
+    ' 13.11, 13.15 and the 788-П journals 13.31, 13.35 take the same path.)
     <Fact>
     Public Sub EsvtJournal_StoresTheArchivesStatusAndNotice()
         ReadBCCASSET()
         Dim arj = "AE_" & Guid.NewGuid().ToString("N").Substring(0, 8) & ".ARJ"
         Dim id = Insert(db.ConnectionString(), "U4512_ESVT_INSERT", "@FILE_ID", "@NUM_F", 1, "@DATE_F", Common.gBaseDate.Date,
                         "@DATE_O", Common.gBaseDate.Date, "@ARJFILENAME", arj, "@ARJFILEPATH", Path.GetTempPath(), "@PR_KVITOK", "0")
+        Insert(db.ConnectionString(), "U4512_ESVT_DETAILS_INSERT", "@NPP_ID", "@BANK_ID", 1, "@FILE_ID", id, "@N_PC", (New Random().Next(10000000, 99999999)).ToString() & "/1000/0000/1/1",
+               "@D_ES", Common.gBaseDate.Date, "@SIZE_ES", 100, "@ND", "1")
         Dim notice = Path.Combine(NewFolder(), "UV_" & arj & ".xml")
         File.WriteAllText(notice, "<?xml version=""1.0""?><Уведомление/>")
-        Dim listed As New List(Of String)
+        Dim listed As New List(Of String), shown As String = Nothing
         Dim main = MainWindow()
         Using answers = New ModalAnswers().Answer(Of Frm4512U_ESVT_JOURNAL)(
             Sub(f)
@@ -98,6 +100,8 @@ Public Class Jobs13_CbExchangeTests
                 f.cmbPR_KVITOK.SelectedIndex = 1
                 f.tbReplyFile.Text = notice
                 f.btnSave.PerformClick()
+                Dim row = Field(Of DataSet)(f, "DS").Tables(0).Rows.Cast(Of DataRow).Single(Function(r) CInt(r("FILE_ID")) = id)
+                shown = String.Join("|", {"PR_KVITOK_NAME", "COUNT_PS", "COUNT_ES_SEND", "COUNT_ES_ERROR", "STATUS_CHECK_DESCR"}.Select(Function(c) row(c).ToString()))
             End Sub)
             Try
                 Run(main, "mnuESVT_Journal_Click")
@@ -107,6 +111,7 @@ Public Class Jobs13_CbExchangeTests
             Assert.Contains(answers.Texts, Function(t) t.Contains("Изменения внесены в базу данных."))
         End Using
         Assert.Contains(arj, listed)
+        Assert.Equal("Принят|1|1|0|Нет", shown)
         Dim saved = Rows(db.ConnectionString(), "U4512_ESVT_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CInt(r("FILE_ID")) = id)
         Assert.Equal("1", CStr(saved("PR_KVITOK")))
         Assert.Equal(Path.GetFileName(notice), CStr(saved("REPLY_FILENAME")))
@@ -475,43 +480,52 @@ Public Class Jobs13_CbExchangeTests
         Assert.Contains(CInt(saved("VIOLATION_ID")), listed)
     End Sub
 
-    ' 13.4 (receipts) 4512-У → ЭСВТ → Приём квитанций о принятии (непринятии) ЭСВТ: the CB's receipt that one message
-    ' was not accepted marks that message with the receipt stored. (13.8, 13.12, 13.16, 13.32, 13.36 likewise.) The FNS
-    ' receipt on the same message (N…, «ЭСВТ получено») is kept apart: the journal of FNS receipts shows it, and deletes
-    ' it there, while the Bank of Russia's stays on the message.
+    ' 13.4 (receipts) 4512-У → ЭСВТ → Приём квитанций о принятии (непринятии) ЭСВТ: two messages of one UK in one archive
+    ' (made at 09:00 and 10:00); the CB's receipt that the second was not accepted, then one that the first was, each
+    ' marks its own message with the receipt stored. (13.8, 13.12, 13.16, 13.32, 13.36 likewise.) The FNS receipt on the
+    ' first (N…, «ЭСВТ получено») is kept apart: the journal of FNS receipts shows it and its status, and deletes it there
+    ' (showing the date and user of that change), while the Bank of Russia's stays on the message.
     <Fact>
     Public Sub EsvtReceipt_MarksTheMessageNotAccepted()
         ReadBCCASSET()
         Dim nPs = (New Random().Next(10000000, 99999999)).ToString() & "/1000/0000/1/1"
-        Insert(db.ConnectionString(), "U4512_ESVT_DETAILS_INSERT", "@NPP_ID", "@BANK_ID", 1, "@FILE_ID", 1, "@N_PC", nPs,
-               "@D_ES", New Date(2026, 12, 10, 9, 0, 0), "@SIZE_ES", 2048, "@ND", "1")
+        Dim archive = Insert(db.ConnectionString(), "U4512_ESVT_INSERT", "@FILE_ID", "@NUM_F", 1, "@DATE_F", New Date(2026, 12, 10), "@DATE_O", New Date(2026, 12, 10),
+                             "@ARJFILENAME", "AE_" & nPs.Substring(0, 8) & ".ARJ", "@ARJFILEPATH", Path.GetTempPath(), "@PR_KVITOK", "0")
+        For Each h In {9, 10}
+            Insert(db.ConnectionString(), "U4512_ESVT_DETAILS_INSERT", "@NPP_ID", "@BANK_ID", 1, "@FILE_ID", archive, "@N_PC", nPs,
+                   "@D_ES", New Date(2026, 12, 10, h, 0, 0), "@SIZE_ES", 2048, "@ND", h.ToString())
+        Next
         Dim folder = NewFolder()
-        Dim receipt = Path.Combine(folder, "E" & VK.MakeXMlFileName_138(nPs).Substring(1))
-        File.WriteAllText(receipt, "<?xml version=""1.0"" encoding=""windows-1251""?><KVIT><REZ_ES>ЭСВТ не принято</REZ_ES>" &
-                          "<DATE_ES>10/12/2026</DATE_ES><TIME_ES>09:00:00</TIME_ES><DATE_KVIT>11/12/2026</DATE_KVIT><TIME_KVIT>15:30:00</TIME_KVIT>" &
-                          "<SIZE_ES>2048</SIZE_ES><OPER>ЦБ</OPER><TEL_OPER>1</TEL_OPER></KVIT>", Text.Encoding.GetEncoding(1251))
-        Dim fns = Path.Combine(folder, "N" & VK.MakeXMlFileName_138(nPs).Substring(1))
-        File.WriteAllText(fns, "<?xml version=""1.0"" encoding=""windows-1251""?><KVIT><REZ_ES>ЭСВТ получено</REZ_ES>" &
-                          "<DATE_ES>10/12/2026</DATE_ES><TIME_ES>09:00:00</TIME_ES><DATE_KVIT>12/12/2026</DATE_KVIT><TIME_KVIT>10:00:00</TIME_KVIT>" &
-                          "<SIZE_ES>2048</SIZE_ES><OPER>ФНС</OPER><TEL_OPER>2</TEL_OPER></KVIT>", Text.Encoding.GetEncoding(1251))
-        Dim fnsShown As String = Nothing, fnsLeft As Object = Nothing
+        Dim receipt = Path.Combine(folder, "E" & VK.MakeXMlFileName_138(nPs).Substring(1)), fns = Path.Combine(folder, "N" & VK.MakeXMlFileName_138(nPs).Substring(1))
+        Dim write = Sub(target As String, rez As String, made As String, received As String, oper As String)
+                        File.WriteAllText(target, "<?xml version=""1.0"" encoding=""windows-1251""?><KVIT><REZ_ES>" & rez & "</REZ_ES>" &
+                                             "<DATE_ES>10/12/2026</DATE_ES><TIME_ES>" & made & "</TIME_ES><DATE_KVIT>" & received.Replace(" ", "</DATE_KVIT><TIME_KVIT>") & "</TIME_KVIT>" &
+                                             "<SIZE_ES>2048</SIZE_ES><OPER>" & oper & "</OPER><TEL_OPER>1</TEL_OPER></KVIT>", Text.Encoding.GetEncoding(1251))
+                    End Sub
+        write(receipt, "ЭСВТ не принято", "10:00:00", "11/12/2026 15:30:00", "ЦБ")
+        write(fns, "ЭСВТ получено", "09:00:00", "12/12/2026 10:00:00", "ФНС")
+        Dim line = Function(r As DataRow, status As String) String.Format("{0}|{1:dd.MM.yyyy HH:mm}|{2}", r("REPLY_FILENAME"), r("D_REPLY"), r(status))
+        Dim fnsShown As String = Nothing, fnsLeft As String = Nothing, fnsListed As IEnumerable(Of String) = Nothing
         Dim main = MainWindow()
         Dim kept = Common.gPathToESC4512U_KVIT
         Common.gPathToESC4512U_KVIT = folder
         Try
             Using answers = New ModalAnswers().Answer(Of Frm4512U_ESVT_KVIT)(Sub(f) f.btnSaveKvitok.PerformClick())
                 Run(main, "mnuESVT_Kvit_Click")
-                Assert.Contains(answers.Texts, Function(t) t.Contains("Приём квитанций осуществлён успешно."))
+                write(receipt, "ЭСВТ принято", "09:00:00", "11/12/2026 16:00:00", "ЦБ")
+                Run(main, "mnuESVT_Kvit_Click")
+                Assert.Equal(2, answers.Texts.Where(Function(t) t.Contains("Приём квитанций осуществлён успешно.")).Count())
             End Using
-            Dim fnsListed = Rows(db.ConnectionString(), "U4512_ESVT_DETAILS_SELECT_WITH_KVIT_FNS").Rows.Cast(Of DataRow).Single(Function(r) r("N_PC").ToString() = nPs)
-            Assert.Equal({Path.GetFileName(fns), "12.12.2026 10:00"}, {CStr(fnsListed("REPLY_FILENAME")), Format(fnsListed("D_REPLY"), "dd.MM.yyyy HH:mm")})
+            fnsListed = Rows(db.ConnectionString(), "U4512_ESVT_DETAILS_SELECT_WITH_KVIT_FNS").Rows.Cast(Of DataRow).Where(Function(r) r("N_PC").ToString() = nPs).
+                OrderBy(Function(r) CDate(r("D_ES"))).Select(Function(r) line(r, "STATUS_CHECK_DESCR")).ToList()
             Using answers = New ModalAnswers().Answer(Of Frm4512U_ESVT_JOURNAL_KVIT_RECEIVE)(
                 Sub(f)
-                    Dim rows = Field(Of DataSet)(f, "DS").Tables(0).Rows.Cast(Of DataRow).ToList()
-                    f.GridDoc.CurrentRowIndex = rows.FindIndex(Function(r) r("N_PC").ToString() = nPs)
+                    Dim first = Function(r As DataRow) r("N_PC").ToString() = nPs AndAlso CDate(r("D_ES")).Hour = 9
+                    f.GridDoc.CurrentRowIndex = Field(Of DataSet)(f, "DS").Tables(0).Rows.Cast(Of DataRow).ToList().FindIndex(first)
                     fnsShown = f.LblImageInDB.Text
                     f.btnDelReplyInDB.PerformClick()
-                    fnsLeft = Field(Of DataSet)(f, "DS").Tables(0).Rows.Cast(Of DataRow).Single(Function(r) r("N_PC").ToString() = nPs)("REPLY_FILENAME")
+                    Dim left = Field(Of DataSet)(f, "DS").Tables(0).Rows.Cast(Of DataRow).Single(first)
+                    fnsLeft = String.Format("{0}|{1:dd.MM.yyyy}|{2}", left("REPLY_FILENAME"), left("DKOR_FNS"), left("UID_FNS_NAME"))
                 End Sub)
                 answers.Yes = True
                 Run(main, "mnuESVT_Journal_Kvit_Click")
@@ -521,12 +535,12 @@ Public Class Jobs13_CbExchangeTests
             CloseMainWindow()
             Common.gPathToESC4512U_KVIT = kept
         End Try
-        Dim message = Rows(db.ConnectionString(), "U4512_ESVT_DETAILS_SELECT_BY_FILE_ID", "@FILE_ID", 1).Rows.Cast(Of DataRow).Single(Function(r) CStr(r("N_PC")) = nPs)
-        Assert.Equal(1, CInt(message("STATUS_CHECK")))
-        Assert.Equal(New Date(2026, 12, 11, 15, 30, 0), CDate(message("D_REPLY")))
-        Assert.Equal(Path.GetFileName(receipt), CStr(message("REPLY_FILENAME")))
+        Dim messages = Rows(db.ConnectionString(), "U4512_ESVT_DETAILS_SELECT_BY_FILE_ID", "@FILE_ID", archive).Rows.Cast(Of DataRow).Where(Function(r) CStr(r("N_PC")) = nPs)
+        Dim name = Path.GetFileName(receipt)
+        Assert.Equal({name & "|11.12.2026 16:00|0", name & "|11.12.2026 15:30|1"}, messages.OrderBy(Function(r) CDate(r("D_ES"))).Select(Function(r) line(r, "STATUS_CHECK")))
+        Assert.Equal({Path.GetFileName(fns) & "|12.12.2026 10:00|Квитанция получена из ФНС России", "||"}, fnsListed)
         Assert.Equal("В базе данных есть файл с квитанцией из ФНС: " & Path.GetFileName(fns), fnsShown)
-        Assert.Equal(DBNull.Value, fnsLeft)
+        Assert.Equal("|" & Format(Date.Today, "dd.MM.yyyy") & "|Пользователь", fnsLeft)
     End Sub
 
 End Class

@@ -18,7 +18,8 @@ Public Class Jobs_S8_ArchivesTests
 
     ' 13.30 788-П → Формирование архивных файлов с запросами информации о ДТ, twice (two signed queries, one after the
     ' other); 13.31 Журнал регистрации архивных файлов → «Детализация архивного файла» of the second archive shows that
-    ' archive in its header (its number of the day and name), not the first. (13.35, the messages' journal, likewise.)
+    ' archive in its header (its number of the day and name), not the first; the journal names its status and counts its
+    ' queries (both signed ones are in it). (13.35, the messages' journal, likewise.)
     <Fact>
     Public Sub DtQueryJournal_DetailsShowTheChosenArchive()
         ReadBCCASSET()
@@ -26,7 +27,7 @@ Public Class Jobs_S8_ArchivesTests
         Dim main = MainWindow()
         Dim kept = {Common.gPathToZAPROS788P_KA_Secret, Common.gPathToZAPROS788P_ARJ, Common.gPathProtokol, gPathTemp}
         Dim made As New List(Of String)
-        Dim header As String = Nothing
+        Dim header As String = Nothing, named As String = Nothing
         Common.gPathToZAPROS788P_KA_Secret = signed
         Common.gPathToZAPROS788P_ARJ = archives
         Common.gPathProtokol = NewFolder()
@@ -50,6 +51,7 @@ Public Class Jobs_S8_ArchivesTests
                     Sub(f)
                         Dim rows = CType(f.GetType().GetField("DS", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), DataSet).Tables(0).Rows.Cast(Of DataRow).ToList()
                         f.GridDoc.CurrentRowIndex = rows.FindIndex(Function(r) CStr(r("ARJ_FILENAME")) = made(1))
+                        named = CStr(rows(f.GridDoc.CurrentRowIndex)("PR_KVITOK_NAME")) & "|" & CStr(rows(f.GridDoc.CurrentRowIndex)("COUNT_ES"))
                         f.btnEdit.PerformClick()
                     End Sub).
                 Answer(Of Frm788P_ZAPROS_JOURNAL_DETAILS)(Sub(f) header = f.tbNUM_F.Text & " " & f.tbFileName.Text)
@@ -65,6 +67,7 @@ Public Class Jobs_S8_ArchivesTests
         End Try
         Dim second = Rows(db.ConnectionString(), "P788_QUERY_ARJ_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CStr(r("ARJ_FILENAME")) = made(1))
         Assert.Equal(CStr(second("NUM_F")) & " " & made(1), header)
+        Assert.Equal("Отправлен|2", named)
     End Sub
 
 End Class
