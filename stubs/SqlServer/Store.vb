@@ -347,6 +347,8 @@ Public Class SqlStore
                     End If
                 Case "UPDATE", "SET", "DELETE", "CLOSE", "AUTHORISE"
                     Dim rows = t.Rows.Where(Function(r) IsKeyRow(r, passed, key)).ToList()
+                    ' A journal's «Удалить все» (UVED_*_LOG_DELETE) removes the rows its list shows, «Действия» @TYPE too.
+                    If name.StartsWith("UVED_") AndAlso name.EndsWith("_LOG_DELETE") Then rows = rows.Where(Filtered(name.Replace("_DELETE", "_SELECT"), Function(r) True, passed)).ToList()
                     For Each r In rows
                         Select Case verb
                             Case "UPDATE", "SET"

@@ -78,7 +78,7 @@ Public Class Jobs12_ToDoTests
 
     ' 12.23 Журнал формирования уведомлений: the journal lists the generated notices (with the actions done, the user who
     ' made it and the payment's number, date and reference) and the user among its users; «Действия» «ПЕЧАТЬ НА ПРИНТЕР»
-    ' lists the notice printed, «ЗАПИСЬ В ФАЙЛ» the one written to a file; «Удалить все» clears them.
+    ' lists the notice printed, «ЗАПИСЬ В ФАЙЛ» the one written to a file; «Удалить все» clears those listed.
     <Fact>
     Public Sub NoticeJournal_ListsAndDeletesAll()
         ' A notice of a client's payment (client and payment as their cards save them), logged as the notice generator
@@ -101,7 +101,7 @@ Public Class Jobs12_ToDoTests
                 Dim row = f.GridDoc.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("OPL_ID").Value) = payment)
                 shown = {"TYPE_DOING", "UID_NAME", "NPP", "D_REFER", "N_REFER"}.Select(Function(c) row.Cells(c).FormattedValue.ToString().Trim()).ToArray()
                 users = f.cmbUSER.Items.Cast(Of Object).Select(Function(x) x.ToString()).ToArray()
-                For Each action In {1, 2, 0}
+                For Each action In {0, 1, 2}
                     f.cmbTypeDoing.SelectedIndex = action
                     f.BtnFilter.PerformClick()
                     byAction.Add(f.GridDoc.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("OPL_ID").Value)).ToArray())
@@ -118,11 +118,12 @@ Public Class Jobs12_ToDoTests
         End Using
         Assert.Equal(2, listed)
         Assert.Equal({"Печать на принтер", "Пользователь", "1", Date.Today.ToString("dd.MM.yyyy"), "ПП-1"}, shown)
-        Assert.Equal({payment}, byAction(0))
-        Assert.Equal({filed}, byAction(1))
-        Assert.Equal(2, byAction(2).Length)
+        Assert.Equal(2, byAction(0).Length)
+        Assert.Equal({payment}, byAction(1))
+        Assert.Equal({filed}, byAction(2))
         Assert.Equal({"< все >", "Пользователь"}, users)
-        Assert.Equal(0, Rows(db.ConnectionString(), "UVED_RUB_LOG_SELECT").Rows.Count)
+        ' «Удалить все» with «ЗАПИСЬ В ФАЙЛ» chosen removes the notice written to a file, not the printed one.
+        Assert.Equal({payment}, Rows(db.ConnectionString(), "UVED_RUB_LOG_SELECT").Rows.Cast(Of DataRow).Select(Function(r) CInt(r("OPL_ID"))).Where(Function(o) o = payment OrElse o = filed))
     End Sub
 
     ' 12.23 Журнал формирования уведомлений о поступлении валюты РФ: «Удалить» deletes the current row, a notice logged as
