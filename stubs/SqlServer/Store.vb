@@ -307,7 +307,8 @@ Public Class SqlStore
                         If Not IsStatus(kv.Key) Then current(kv.Key) = Typed(kv.Key, kv.Value)
                     Next
                     ' A key of parts led by the bank (a bank's month: F664_TUNER's balance of a currency and account type) is given
-                    ' whole by the caller: one already kept is a duplicate (RC 30, FrmTuner664D's «Дублирование информации»).
+                    ' whole by the caller: one already kept is a duplicate (RC 30, FrmTuner664D's «Дублирование информации»); so is
+                    ' a change onto another row's key.
                     If key IsNot Nothing AndAlso key.StartsWith("BANK_ID+") AndAlso t.Rows.Any(Function(r) IsKeyRow(r, passed, key)) Then
                         Dim duplicate = StatusAnswer(30)
                         duplicate.Status = 30
@@ -347,6 +348,12 @@ Public Class SqlStore
                     End If
                 Case "UPDATE", "SET", "DELETE", "CLOSE", "AUTHORISE"
                     Dim rows = t.Rows.Where(Function(r) IsKeyRow(r, passed, key)).ToList()
+                    Dim moved = passed.Where(Function(kv) Not kv.Key.EndsWith("_ORIGINAL")).ToDictionary(Function(kv) kv.Key, Function(kv) kv.Value, StringComparer.OrdinalIgnoreCase)
+                    If verb = "UPDATE" AndAlso key IsNot Nothing AndAlso key.StartsWith("BANK_ID+") AndAlso t.Rows.Any(Function(r) Not rows.Contains(r) AndAlso IsKeyRow(r, moved, key)) Then
+                        Dim duplicate = StatusAnswer(30)
+                        duplicate.Status = 30
+                        Return duplicate
+                    End If
                     ' A journal's «Удалить все» (UVED_*_LOG_DELETE) removes the rows its list shows, «Действия» @TYPE too.
                     If name.StartsWith("UVED_") AndAlso name.EndsWith("_LOG_DELETE") Then rows = rows.Where(Filtered(name.Replace("_DELETE", "_SELECT"), Function(r) True, passed)).ToList()
                     For Each r In rows

@@ -407,6 +407,8 @@ Public Class Jobs11_CalcReportsTests
                 End Sub).
             Answer(Of FrmTuner664D)(
                 Sub(f)
+                    ' The correction of 826 first onto 756, which has its row: refused.
+                    If n = 4 Then f.tbKVAL.Text = "756" : f.btnSave.PerformClick() : f.tbKVAL.Text = "826"
                     If entered(n) IsNot Nothing Then f.tbKVAL.Text = entered(n)
                     f.tbREST.Text = entered(n + 1)
                     n += 2
@@ -421,8 +423,9 @@ Public Class Jobs11_CalcReportsTests
             Finally
                 CloseMainWindow()
             End Try
-            Assert.True(answers.Texts.Count = 6 AndAlso answers.Texts(0).Contains("Информация добавлена в базу данных") AndAlso answers.Texts(2).Contains("Изменения внесены в базу данных") AndAlso
-                        answers.Texts(4).Contains("Изменения внесены в базу данных") AndAlso answers.Texts(5).Contains("Дублирование информации"), String.Join(" | ", answers.Texts))
+            Assert.True(answers.Texts.Count = 7 AndAlso answers.Texts(0).Contains("Информация добавлена в базу данных") AndAlso answers.Texts(2).Contains("Дублирование информации") AndAlso
+                        answers.Texts(3).Contains("Изменения внесены в базу данных") AndAlso answers.Texts(5).Contains("Изменения внесены в базу данных") AndAlso
+                        answers.Texts(6).Contains("Дублирование информации"), String.Join(" | ", answers.Texts))
         End Using
         Dim saved = Rows(db.ConnectionString(), "F664_TUNER_SELECT", "@YEAR", "2019", "@MONTH", "03").Rows.Cast(Of DataRow)().Where(Function(r) CStr(r("KVAL")) = "756" OrElse CStr(r("KVAL")) = "826").ToList()
         Assert.Equal({"826 350"}, saved.Select(Function(r) CStr(r("KVAL")) & " " & Convert.ToDecimal(r("REST_BEGIN")).ToString("0")))
