@@ -266,6 +266,7 @@ Partial Public Class FrmReportViewer
             ' A non-blank pSTATE must be numeric, or CInt throws.
             dcmd.Parameters.AddWithValue("@STATE", CInt(pSTATE))
         End If
+        dcmd.Parameters.AddWithValue("@D_CALC", BCCAS.Convert.Date.FromString(sDATE_CALC, "dd.MM.yyyy"))
         dq = BCCAS.Security.Sql.ExecuteQuery(dcmd)
 
         If dq.Status <> 0 Then

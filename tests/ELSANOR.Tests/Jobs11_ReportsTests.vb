@@ -356,8 +356,8 @@ Public Class Jobs11_ReportsTests
         Assert.Contains("SPR_CONFIRM_SELECT_DOUBLE_GTD", text)
     End Sub
 
-    ' 11.27 UK whose PD sum exceeds the contract sum, to Excel: the UK whose PD up to the date sum 1200 on a contract of 1000
-    ' is written with that sum, the UK whose PD stay within it is not.
+    ' 11.27 UK whose PD sum exceeds the contract sum, to Excel and to the viewer: the UK whose PD up to the date sum 1200 on a
+    ' contract of 1000 is listed with that sum, the UK whose PD stay within it up to the date (700 + 500 after it) is not.
     <Fact>
     Public Sub PDSumAboveContract_WritesTheUKAboveItsContractSum()
         Dim client = SavedClient("ООО «Превышение»")
@@ -367,10 +367,10 @@ Public Class Jobs11_ReportsTests
         For Each n In {"26020271/1481/0000/1/1", "26020272/1481/0000/1/1"}
             Dim uk = Insert("UK_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@NAMEB_OFORM", "АО «Банк»", "@D_PS", #2/2/2026#, "@N_PS", n, "@NAMER", "ООО «Превышение»",
                             "@DOG_ID", contract("DOG_ID"), "@DOG_NPP", contract("DOG_NPP"))
-            ' The PD as their card (FrmSPR_CONFIRMD) saves them: 700 + 500 on the first UK, 700 on the second.
-            For Each sum In If(n.StartsWith("26020271"), {700D, 500D}, {700D})
-                Saved("SPR_CONFIRM_INSERT", "@RESIDENT_ID", client, "@PS_ID", uk, "@SPR_ID", 1, "@NPP", 1, "@KODD", "01_3", "@DIRECTION", 1, "@D_PRED", #2/10/2026#,
-                      "@D_DOC", #2/9/2026#, "@SUMP", sum, "@VALP", "840", "@SUMK", sum, "@UID", BCCAS.Current.User.UID, "@RC", 0)
+            ' The PD as their card (FrmSPR_CONFIRMD) saves them: 700 + 500 on the first UK, 700 and 500 of 10.04.2026 on the second.
+            For Each pd In If(n.StartsWith("26020271"), {Tuple.Create(700D, #2/9/2026#), Tuple.Create(500D, #2/9/2026#)}, {Tuple.Create(700D, #2/9/2026#), Tuple.Create(500D, #4/10/2026#)})
+                Saved("SPR_CONFIRM_INSERT", "@RESIDENT_ID", client, "@PS_ID", uk, "@SPR_ID", 1, "@NPP", 1, "@KODD", "01_3", "@DIRECTION", 1, "@D_PRED", pd.Item2.AddDays(1),
+                      "@D_DOC", pd.Item2, "@SUMP", pd.Item1, "@VALP", "840", "@SUMK", pd.Item1, "@UID", BCCAS.Current.User.UID, "@RC", 0)
             Next
         Next
         Dim root = Path.GetTempPath()
@@ -387,6 +387,14 @@ Public Class Jobs11_ReportsTests
             Assert.Single(rows.Where(Function(r) r.Contains("26020271/1481/0000/1/1") AndAlso r.Contains("1200") AndAlso r.Contains("200")))
             Assert.DoesNotContain(rows, Function(r) r.Contains("26020272/1481/0000/1/1"))
         End Using
+        form = New FrmPS_CHECK_SUMK()
+        Dim text = Run(form, Sub()
+                                 Dim residents = Field(Of ComboBox)(form, "cmbResidents")
+                                 residents.SelectedIndex = residents.FindStringExact("ООО «Превышение»")
+                                 Field(Of TextBox)(form, "txtDSOST").Text = "31.03.2026"
+                             End Sub, "btnPrint_Click")
+        Assert.Contains("26020271/1481/0000/1/1", text)
+        Assert.DoesNotContain("26020272/1481/0000/1/1", text)
     End Sub
 
     ' 11.26 Registered credit agreements whose initial-debt date (section 6.2) is later than the UK's date: the client's
