@@ -39,6 +39,7 @@ Partial Public Class FrmSPR_VAL_OPRD
         tbD_ZA.Text = ""
         tbN_ZA.Text = ""
         cmbPS.Text = ""
+        cmbPS.SelectedIndex = -1
         cmbVALK.SelectedIndex = -1
         tbSUMK.Text = ""
         tbKKURS.Text = ""

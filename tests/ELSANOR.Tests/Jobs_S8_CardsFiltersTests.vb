@@ -10,8 +10,10 @@ Public Class Jobs_S8_CardsFiltersTests
     End Sub
 
     <Fact>
-    Public Sub AddOperationCertificate138And117_TakesANextLineWithTheSameCode() ' 8.3, the 138-И and 117-И cards
+    Public Sub AddOperationCertificate138And117_TakesANextLineWithTheSameCode() ' 8.3, the 138-И and 117-И cards (the 117-И lines under the same UK)
         Using jobs As New DocumentJobs(db)
+            Dim ps = jobs.RegisterUK()
+            Dim nPs = CStr(jobs.Rows("UK_SELECT", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single(Function(r) CInt(r("PS_ID")) = ps)("N_PS")).Trim()
             Dim frm = jobs.Open(Of FrmMDI_VO)(MDI.MDIForm.VO)
             Using answers = New ModalAnswers() With {.Yes = True}
                 answers.Answer(Of FrmSPR_VAL_OPRD_138I)(
@@ -22,13 +24,13 @@ Public Class Jobs_S8_CardsFiltersTests
                             d.tbN_UVED.Text = "N" & sum
                             d.tbD_UVED.Text = "01.04.2015"
                             d.tbD_SPR.Text = "01.04.2015"
+                            d.tbN_DOG.Text = "К-138" ' a contract with no UK: the card's proposed UK goes
+                            d.tbD_DOG.Text = "10.01.2015"
                             d.cmbKODOP.SelectedIndex = d.cmbKODOP.FindStringExact("10100")
                             d.cmbVALP.Text = "840"
                             d.tbSUMP.Text = sum
                             d.cmbVALK.Text = "840"
                             d.tbSUMK.Text = sum
-                            d.tbN_DOG.Text = "К-138"
-                            d.tbD_DOG.Text = "10.01.2015"
                             d.cmdAdd.PerformClick()
                         Next
                     End Sub)
@@ -40,6 +42,7 @@ Public Class Jobs_S8_CardsFiltersTests
                             d.cmbNumSchet.SelectedIndex = d.cmbNumSchet.FindString("40702840000000000001")
                             d.cmbDIRECTION.SelectedIndex = d.cmbDIRECTION.FindString("1")
                             d.tbD_SPR.Text = "01.04.2011"
+                            d.cmbPS.SelectedIndex = d.cmbPS.FindString(nPs)
                             d.cmbKODOP.SelectedIndex = d.cmbKODOP.FindStringExact("10100")
                             d.cmbVALP.Text = "840"
                             d.tbSUMP.Text = sum
@@ -55,8 +58,8 @@ Public Class Jobs_S8_CardsFiltersTests
                             answers.Texts(2).Contains("Справка добавлена.") AndAlso answers.Texts(3).Contains("Справка добавлена."), shown) ' the 117-И card says so for every line (FrmSPR_VAL_OPRD.3.vb:110)
             End Using
             Dim rows = jobs.Rows("SPR_VAL_OPR_SELECT_VO", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).OrderBy(Function(r) CInt(r("VO_ID")))
-            Assert.Equal({"1 10100 40", "1 10100 41", "0 10100 50", "0 10100 51"},
-                         rows.Select(Function(r) CStr(r("PRIZ_138")) & " " & CStr(r("KODOP")) & " " & CDec(r("SUMP")).ToString("0")))
+            Assert.Equal({"1 10100 40 ", "1 10100 41 ", "0 10100 50 " & nPs, "0 10100 51 " & nPs},
+                         rows.Select(Function(r) CStr(r("PRIZ_138")) & " " & CStr(r("KODOP")) & " " & CDec(r("SUMP")).ToString("0") & " " & r("N_PS").ToString().Trim()))
         End Using
     End Sub
 
