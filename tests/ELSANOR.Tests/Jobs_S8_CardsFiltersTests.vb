@@ -68,7 +68,7 @@ Public Class Jobs_S8_CardsFiltersTests
         Using jobs As New DocumentJobs(db)
             Dim a = jobs.RegisterUK(credit:=True)
             Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
-            Dim listed As String() = Nothing, left As String() = Nothing, edited As String = Nothing, others As String() = Nothing, othersLeft As String() = Nothing, debtEdited As String = Nothing
+            Dim listed As String() = Nothing, left As String() = Nothing, edited As String = Nothing, others As String() = Nothing, othersLeft As String() = Nothing, debtEdited As String = Nothing, menuShown As String = Nothing
             Dim rowsOf = Function(grid As DataGridView) grid.Rows.Cast(Of DataGridViewRow).
                              Select(Function(r) CStr(CType(r.DataBoundItem, DataRowView)("PD_TYPE")) & " " & CType(r.DataBoundItem, DataRowView)("N_GTD").ToString()).ToArray()
             Dim choose = Sub(grid As DataGridView, nGtd As String)
@@ -134,7 +134,7 @@ Public Class Jobs_S8_CardsFiltersTests
                     Dim grid = CType(Field(card, "gridPD"), DataGridView)
                     listed = rowsOf(grid)
                     others = othersOf(grid)
-                    ' «Изменить» on the VBK's PD: its card opens filled; the sums changed and saved.
+                    ' «Редактировать» of the menu a right press on the VBK's PD row opens: its card opens filled; the sums changed and saved.
                     choose(grid, "S8-ВБК")
                     Jobs06_UkMoreTests.WhenOpen(Of FrmSPR_CONFIRM_VBKD)(
                         Sub(document)
@@ -144,7 +144,10 @@ Public Class Jobs_S8_CardsFiltersTests
                             DocumentJobs.Handler(document, "btnSave_Click", document, EventArgs.Empty)
                             If Not document.IsDisposed Then document.Close()
                         End Sub)
-                    DocumentJobs.Handler(card, "btnEditPD_Click", card, EventArgs.Empty)
+                    Dim menu = CType(grid, BCCAS.Data.GridView).ContextMenuOnRows, at = grid.GetCellDisplayRectangle(grid.CurrentCell.ColumnIndex, grid.CurrentCell.RowIndex, False)
+                    GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New MouseEventArgs(MouseButtons.Right, 1, at.X + 2, at.Y + 2, 0)})
+                    menuShown = menu.Visible & ": " & String.Join(", ", menu.Items.OfType(Of ToolStripMenuItem).Where(Function(i) i.Visible AndAlso i.Enabled).Select(Function(i) i.Text))
+                    menu.Items.Cast(Of ToolStripItem).Single(Function(i) i.Text = "Редактировать").PerformClick()
                     ' «Удалить» on the bank's own PD, answered «Да».
                     choose(grid, "S8-СВОЙ")
                     DocumentJobs.Handler(card, "btnRemovePD_Click", card, EventArgs.Empty)
@@ -172,6 +175,7 @@ Public Class Jobs_S8_CardsFiltersTests
             Assert.Equal({"2 01.06.2012 00151 70", "4 02.07.2012 S8 30"}, others)
             Assert.StartsWith("01.06.2012 70", debtEdited)
             Assert.Equal({"2 01.06.2012 00151 70"}, othersLeft)
+            Assert.Equal("True: Добавить ПД, Добавить ПД из переводной ВБК, Редактировать, Удалить", menuShown)
             Assert.Equal("S8-ВБК 100,00", edited)
             Assert.Equal({"2 ", "3 S8-ВБК", "4 "}, left.OrderBy(Function(x) x))
             Assert.Equal(90D, CDec(jobs.Rows("SPR_CONFIRM_VBK_SELECT", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a).Rows.Cast(Of DataRow).Single()("SUMP")))

@@ -488,6 +488,8 @@ Namespace BCCAS.Data
             MyBase.OnCellMouseDown(e)
             If e.Button = MouseButtons.Right AndAlso e.RowIndex >= 0 AndAlso ContextMenuOnRows IsNot Nothing Then
                 SetCurrentRow(e.RowIndex)
+                ' The menu's SourceControl is the grid (Mono's Show leaves it empty; its internal SetSourceControl sets it).
+                GetType(ContextMenuStrip).GetMethod("SetSourceControl", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.Invoke(ContextMenuOnRows, {Me})
                 ContextMenuOnRows.Show(Me, PointToClient(Cursor.Position))
             End If
         End Sub
