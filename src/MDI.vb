@@ -619,7 +619,7 @@ Public Module MDI
         With CurrentID
             Select Case form
                 Case MDIForm.UpolnomB : FrmMDI_UPOLNOM_B.RefreshUpolnomB(RowSelect.Current, .UPOLNOMB_ID)
-                Case MDIForm.Groups : FrmMDI_GROUPS.RefreshGroups(RowSelect.Key, .GROUP_ID)
+                Case MDIForm.Groups : FrmMDI_GROUPS.RefreshGroups(RowSelect.Key, .GROUP_ID) : _cascaded.Remove(form) ' its clients are read again
                 Case MDIForm.Residents : FrmMDI_RESIDENTS.RefreshResidents(RowSelect.Down, .RESIDENT_ID)
                 Case MDIForm.UpolnomR : FrmMDI_UPOLNOM_R.RefreshUpolnomR(RowSelect.Current, .UPOLNOMR_ID)
                 Case MDIForm.Scheta : FrmMDI_SCHET.RefreshSchet(RowSelect.Current, .SCHET_ID)
@@ -649,7 +649,7 @@ Public Module MDI
         Select Case form
             Case MDIForm.UpolnomB : FrmMDI_UPOLNOM_B.RefreshUpolnomB(RowSelect.SameIndex)
             Case MDIForm.Groups : FrmMDI_GROUPS.RefreshGroups(RowSelect.SameIndex)
-            Case MDIForm.Residents : FrmMDI_RESIDENTS.RefreshResidents(RowSelect.Return)
+            Case MDIForm.Residents : FrmMDI_RESIDENTS.RefreshResidents(RowSelect.Return) : FrmMDI_GROUPS.RefreshGroups(RowSelect.Key, CurrentID.GROUP_ID)
             Case MDIForm.UpolnomR : FrmMDI_UPOLNOM_R.RefreshUpolnomR(RowSelect.SameIndex)
             Case MDIForm.Scheta : FrmMDI_SCHET.RefreshSchet(RowSelect.SameIndex)
             Case MDIForm.InPart : FrmMDI_IN_PART.RefreshInPart(RowSelect.SameIndex)

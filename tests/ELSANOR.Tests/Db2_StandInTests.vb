@@ -44,7 +44,8 @@ Public Class Db2_StandInTests
     End Sub
 
     ' 3.2 Группы Клиентов Банка: a client un-ticked in the group's editor leaves the group (its members are cleared and
-    ' those still chosen written again); the group deleted takes its members with it.
+    ' those still chosen written again) and the Клиенты register and the main window's client list; 3.4: the client left
+    ' deleted, the groups register counts none; the group deleted takes its members with it.
     <Fact>
     Public Sub ClientGroups_AClientTakenOutLeavesTheGroup()
         Dim tag = Guid.NewGuid().ToString("N").Substring(0, 6)
@@ -70,9 +71,15 @@ Public Class Db2_StandInTests
                 register.Add()
                 group = CInt(Rows(db.ConnectionString(), "RESIDENTS_GROUP_SELECT_181").Rows.Cast(Of DataRow).Single(Function(r) CStr(r("GROUP_NAME")) = "Состав " & tag)("GROUP_ID"))
                 Assert.Equal({alfa, beta}, members(group).OrderBy(Function(x) x).ToArray())
+                Run(main, "mnuResidents_Click")
+                Dim clients = DirectCast(main.GetMDIForm(MDI.MDIForm.Residents), MDI.IMDI)
                 register.Edit()
                 Assert.Equal({beta}, members(group))
+                Assert.Equal({beta}, clients.Table.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("RESIDENT_ID").Value)))
+                Assert.Equal({beta}, CType(main.cmbResidents.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) CInt(r("RESIDENT_ID"))))
                 answers.Yes = True
+                clients.Delete()
+                Assert.Equal(0, CInt(register.Table.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("GROUP_ID").Value) = group).Cells("RESIDENTS_COUNT").Value))
                 register.Delete()
             End Using
         Finally
