@@ -24,7 +24,7 @@ Public Class Jobs_S8_CardsFiltersTests
                             d.tbN_UVED.Text = "N" & sum
                             d.tbD_UVED.Text = "01.04.2015"
                             d.tbD_SPR.Text = "01.04.2015"
-                            d.tbN_DOG.Text = "К-138" ' a contract with no UK: the card's proposed UK goes
+                            d.tbN_DOG.Text = "К-138" ' a contract with no UK (typing it clears the UK the card proposes)
                             d.tbD_DOG.Text = "10.01.2015"
                             d.cmbKODOP.SelectedIndex = d.cmbKODOP.FindStringExact("10100")
                             d.cmbVALP.Text = "840"
