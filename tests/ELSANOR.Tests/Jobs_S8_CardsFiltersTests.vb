@@ -10,8 +10,10 @@ Public Class Jobs_S8_CardsFiltersTests
     End Sub
 
     <Fact>
-    Public Sub AddOperationCertificate138And117_TakesANextLineWithTheSameCode() ' 8.3, the 138-И and 117-И cards
+    Public Sub AddOperationCertificate138And117_TakesANextLineWithTheSameCode() ' 8.3, the 138-И and 117-И cards (the 117-И lines under the same UK)
         Using jobs As New DocumentJobs(db)
+            Dim ps = jobs.RegisterUK()
+            Dim nPs = CStr(jobs.Rows("UK_SELECT", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single(Function(r) CInt(r("PS_ID")) = ps)("N_PS")).Trim()
             Dim frm = jobs.Open(Of FrmMDI_VO)(MDI.MDIForm.VO)
             Using answers = New ModalAnswers() With {.Yes = True}
                 answers.Answer(Of FrmSPR_VAL_OPRD_138I)(
@@ -22,13 +24,13 @@ Public Class Jobs_S8_CardsFiltersTests
                             d.tbN_UVED.Text = "N" & sum
                             d.tbD_UVED.Text = "01.04.2015"
                             d.tbD_SPR.Text = "01.04.2015"
+                            d.tbN_DOG.Text = "К-138" ' a contract with no UK (typing it clears the UK the card proposes)
+                            d.tbD_DOG.Text = "10.01.2015"
                             d.cmbKODOP.SelectedIndex = d.cmbKODOP.FindStringExact("10100")
                             d.cmbVALP.Text = "840"
                             d.tbSUMP.Text = sum
                             d.cmbVALK.Text = "840"
                             d.tbSUMK.Text = sum
-                            d.tbN_DOG.Text = "К-138"
-                            d.tbD_DOG.Text = "10.01.2015"
                             d.cmdAdd.PerformClick()
                         Next
                     End Sub)
@@ -40,6 +42,7 @@ Public Class Jobs_S8_CardsFiltersTests
                             d.cmbNumSchet.SelectedIndex = d.cmbNumSchet.FindString("40702840000000000001")
                             d.cmbDIRECTION.SelectedIndex = d.cmbDIRECTION.FindString("1")
                             d.tbD_SPR.Text = "01.04.2011"
+                            d.cmbPS.SelectedIndex = d.cmbPS.FindString(nPs)
                             d.cmbKODOP.SelectedIndex = d.cmbKODOP.FindStringExact("10100")
                             d.cmbVALP.Text = "840"
                             d.tbSUMP.Text = sum
@@ -55,8 +58,8 @@ Public Class Jobs_S8_CardsFiltersTests
                             answers.Texts(2).Contains("Справка добавлена.") AndAlso answers.Texts(3).Contains("Справка добавлена."), shown) ' the 117-И card says so for every line (FrmSPR_VAL_OPRD.3.vb:110)
             End Using
             Dim rows = jobs.Rows("SPR_VAL_OPR_SELECT_VO", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).OrderBy(Function(r) CInt(r("VO_ID")))
-            Assert.Equal({"1 10100 40", "1 10100 41", "0 10100 50", "0 10100 51"},
-                         rows.Select(Function(r) CStr(r("PRIZ_138")) & " " & CStr(r("KODOP")) & " " & CDec(r("SUMP")).ToString("0")))
+            Assert.Equal({"1 10100 40 ", "1 10100 41 ", "0 10100 50 " & nPs, "0 10100 51 " & nPs},
+                         rows.Select(Function(r) CStr(r("PRIZ_138")) & " " & CStr(r("KODOP")) & " " & CDec(r("SUMP")).ToString("0") & " " & r("N_PS").ToString().Trim()))
         End Using
     End Sub
 
@@ -65,7 +68,7 @@ Public Class Jobs_S8_CardsFiltersTests
         Using jobs As New DocumentJobs(db)
             Dim a = jobs.RegisterUK(credit:=True)
             Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
-            Dim listed As String() = Nothing, left As String() = Nothing, edited As String = Nothing, others As String() = Nothing, othersLeft As String() = Nothing, debtEdited As String = Nothing
+            Dim listed As String() = Nothing, left As String() = Nothing, edited As String = Nothing, others As String() = Nothing, othersLeft As String() = Nothing, debtEdited As String = Nothing, menuShown As String = Nothing
             Dim rowsOf = Function(grid As DataGridView) grid.Rows.Cast(Of DataGridViewRow).
                              Select(Function(r) CStr(CType(r.DataBoundItem, DataRowView)("PD_TYPE")) & " " & CType(r.DataBoundItem, DataRowView)("N_GTD").ToString()).ToArray()
             Dim choose = Sub(grid As DataGridView, nGtd As String)
@@ -131,7 +134,7 @@ Public Class Jobs_S8_CardsFiltersTests
                     Dim grid = CType(Field(card, "gridPD"), DataGridView)
                     listed = rowsOf(grid)
                     others = othersOf(grid)
-                    ' «Изменить» on the VBK's PD: its card opens filled; the sums changed and saved.
+                    ' «Редактировать» of the menu a right press on the VBK's PD row opens: its card opens filled; the sums changed and saved.
                     choose(grid, "S8-ВБК")
                     Jobs06_UkMoreTests.WhenOpen(Of FrmSPR_CONFIRM_VBKD)(
                         Sub(document)
@@ -141,7 +144,10 @@ Public Class Jobs_S8_CardsFiltersTests
                             DocumentJobs.Handler(document, "btnSave_Click", document, EventArgs.Empty)
                             If Not document.IsDisposed Then document.Close()
                         End Sub)
-                    DocumentJobs.Handler(card, "btnEditPD_Click", card, EventArgs.Empty)
+                    Dim menu = CType(grid, BCCAS.Data.GridView).ContextMenuOnRows, at = grid.GetCellDisplayRectangle(grid.CurrentCell.ColumnIndex, grid.CurrentCell.RowIndex, False)
+                    GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New MouseEventArgs(MouseButtons.Right, 1, at.X + 2, at.Y + 2, 0)})
+                    menuShown = menu.Visible & ": " & String.Join(", ", menu.Items.OfType(Of ToolStripMenuItem).Where(Function(i) i.Visible AndAlso i.Enabled).Select(Function(i) i.Text))
+                    menu.Items.Cast(Of ToolStripItem).Single(Function(i) i.Text = "Редактировать").PerformClick()
                     ' «Удалить» on the bank's own PD, answered «Да».
                     choose(grid, "S8-СВОЙ")
                     DocumentJobs.Handler(card, "btnRemovePD_Click", card, EventArgs.Empty)
@@ -169,6 +175,7 @@ Public Class Jobs_S8_CardsFiltersTests
             Assert.Equal({"2 01.06.2012 00151 70", "4 02.07.2012 S8 30"}, others)
             Assert.StartsWith("01.06.2012 70", debtEdited)
             Assert.Equal({"2 01.06.2012 00151 70"}, othersLeft)
+            Assert.Equal("True: Добавить ПД, Добавить ПД из переводной ВБК, Редактировать, Удалить", menuShown)
             Assert.Equal("S8-ВБК 100,00", edited)
             Assert.Equal({"2 ", "3 S8-ВБК", "4 "}, left.OrderBy(Function(x) x))
             Assert.Equal(90D, CDec(jobs.Rows("SPR_CONFIRM_VBK_SELECT", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a).Rows.Cast(Of DataRow).Single()("SUMP")))
