@@ -2377,7 +2377,7 @@ Public Class SqlStore
     ''' another document (N_KONTR, D_KONTR); @FLAG_DIRECTION 1 the credits (directions 1, 7, 8), -1 the debits (2, 9, 0);
     ''' @FLAG_STATUS 1 the UK on register (no D_CLOSE), 0 those taken off; UK_SELECT_181 @TYPE 1 contracts, 2 credit
     ''' agreements, @FLAG_ACCEPT 1 the UK accepted from another bank; the lists' @VID_KONTR a list of kinds; VIDOP_SELECT
-    ''' @TYPE the operation codes for contracts (1) or credit agreements (2); the advanced payment filter's X_BEG..X_END ranges (the payment report's X_S..X_PO; a report's of the column as the row answers it, text by its order), X_LIST lists "A#B" (currencies by their first three
+    ''' @TYPE the operation codes for contracts (1) or credit agreements (2); the advanced payment filter's X_BEG..X_END ranges (the search's X..X_END; the payment report's X_S..X_PO; a report's of the column as the row answers it, text by its order), X_LIST lists "A#B" (currencies by their first three
     ''' characters), @FLAG_PRIZ_OUT 1 set, 2 not set, @TYPE_SCHET_ID the account's type, @NAMEP a part of the counterparty's
     ''' name; PS_SELECT_FOR_PEREOF (16.2) leaves out the UK that already hold a change (UK_MOD) of @D_PS_MOD on the basis
     ''' @PRIZ_PEREOF (the change about to be made, no columns of the UK), or of any basis from @FILTR_D_BEG to @FILTR_D_END.</summary>
@@ -2414,6 +2414,12 @@ Public Class SqlStore
                     Where(Function(m) Normal(Cell(m, by)) = v).Select(Function(m) Normal(Cell(m, listed))))
                 rules.Add(Function(r) kept.Contains(Normal(Cell(r, listed))))
             End If
+        End If
+        ' FIND_PS (the search's UK tab) sends the UK number's parts apart (@N_PS the first, @REGN_1 and @REGN_2 the bank's):
+        ' the UK whose number's first three parts (split on «/») are those passed.
+        If name = "FIND_PS" Then
+            Dim parts = {take("N_PS"), take("REGN_1"), take("REGN_2")}
+            rules.Add(Function(r) Enumerable.Range(0, 3).All(Function(i) parts(i) Is Nothing OrElse Normal((TdsType.ToText(Cell(r, "N_PS")) & "//").Split("/"c)(i)) = parts(i)))
         End If
         ' RESIDENTS_SELECT_OTCHET (11.16) lists the clients the user marked for its @REPORT_NAME.
         If name = "RESIDENTS_SELECT_OTCHET" Then
@@ -2472,7 +2478,15 @@ Public Class SqlStore
                 rules.Add(Function(r) accepted.Contains(Normal(Cell(r, "PS_ID"))))
             End If
         End If
-        If name.StartsWith("OPLATA_SELECT") OrElse CheckReports.Contains(name) Then
+        ' The search (FIND_*) sends a date as @X and @X_END (the start day again when no range is shown; NULL: open): @X is
+        ' the range's start, as @X_BEG.
+        If name.StartsWith("FIND_") Then
+            For Each k In passed.Keys.Where(Function(x) x.EndsWith("_END") AndAlso passed.ContainsKey(x.Substring(0, x.Length - 4))).ToList()
+                passed(k.Substring(0, k.Length - 4) & "_BEG") = passed(k.Substring(0, k.Length - 4))
+                passed.Remove(k.Substring(0, k.Length - 4))
+            Next
+        End If
+        If name.StartsWith("OPLATA_SELECT") OrElse name.StartsWith("FIND_") OrElse CheckReports.Contains(name) Then
             For Each k In passed.Keys.Where(Function(x) x.EndsWith("_BEG") OrElse x.EndsWith("_END") OrElse x.EndsWith("_LIST") OrElse x.EndsWith("_S") OrElse x.EndsWith("_PO")).ToList()
                 Dim bound = passed(k), column = k.Substring(0, k.LastIndexOf("_"c))
                 passed.Remove(k)
@@ -2483,7 +2497,7 @@ Public Class SqlStore
                 Else
                     Dim upper = k.EndsWith("_END") OrElse k.EndsWith("_PO")
                     rules.Add(Function(r)
-                                  Dim v = If(CheckReports.Contains(name), Value(r, column), Cell(r, column))
+                                  Dim v = If(CheckReports.Contains(name) OrElse name.StartsWith("FIND_"), Value(r, column), Cell(r, column))
                                   If TypeOf v Is DBNull Then Return False
                                   Dim c = If(TypeOf bound Is Date OrElse TypeOf v Is Date, TdsType.ToDate(v).Date.CompareTo(TdsType.ToDate(bound).Date),
                                              If(Decimal.TryParse(TdsType.ToText(v), NumberStyles.Float, CultureInfo.InvariantCulture, Nothing), Amount(v).CompareTo(Amount(bound)), String.CompareOrdinal(Normal(v), Normal(bound))))
