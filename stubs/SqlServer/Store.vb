@@ -254,18 +254,23 @@ Public Class SqlStore
             Dim t As Table = Nothing
             If tableName <> "" AndAlso Not tables.TryGetValue(tableName, t) Then t = New Table()
             ' SPR_CONFIRM_INSERT_FROM_STAT (14.7), _FROM_GTD (14.1): a statistical form (a DT) changes its UK's PD of the same
-            ' registration number (REGNUM; the DT's ND), answered as PD_ID; when the UK has none, the PD it adds is answered as
-            ' PD_NEW_ID (PD_ID 0).
+            ' registration number (REGNUM; the DT's ND) or of the form it annuls (REGNUM_CANCEL), answered as PD_ID; when the UK
+            ' has none, the PD it adds is answered as PD_NEW_ID (PD_ID 0).
             Dim fromDt = name = "SPR_CONFIRM_INSERT_FROM_GTD", fromFts = fromDt OrElse name = "SPR_CONFIRM_INSERT_FROM_STAT", number = If(fromDt, "ND", "REGNUM")
-            Dim formPd = If(fromFts, t.Rows.FirstOrDefault(Function(x) Normal(Cell(x, "PS_ID")) = Normal(passed("PS_ID")) AndAlso Normal(Cell(x, number)) = Normal(passed(number))), Nothing)
+            Dim annulled = If(passed.ContainsKey("REGNUM_CANCEL") AndAlso Not TypeOf passed("REGNUM_CANCEL") Is DBNull, Normal(passed("REGNUM_CANCEL")), Nothing)
+            Dim formPd = If(fromFts, t.Rows.FirstOrDefault(Function(x) Normal(Cell(x, "PS_ID")) = Normal(passed("PS_ID")) AndAlso
+                                                               (Normal(Cell(x, number)) = Normal(passed(number)) OrElse annulled IsNot Nothing AndAlso Normal(Cell(x, number)) = annulled)), Nothing)
             If formPd IsNot Nothing Then passed("PD_ID") = formPd("PD_ID") : verb = "UPDATE"
             ' The PD holds the form's number, its date (the number's middle part), kind 22_4 (ИМ, goods brought in) or 22_3, the
             ' kinds the PD card leaves to this automatic load (FrmPDD.7.vb:1027-1031; a DT: 01_4 or 01_3), currency (G07_KOD; a DT's G221, by its letter code) and value (G07_STOIM; G222), under its UK's
-            ' instruction (PRIZ_138 as the PD card counts it; none: 0).
+            ' instruction (PRIZ_138 as the PD card counts it; none: 0), in its UK's contract currency (VALK), and where that is
+            ' the form's, of the form's value (SUMK; else the UK's contract answers it).
             If fromFts Then
                 passed("N_GTD") = passed(number) : passed("SUMP") = passed(If(fromDt, "G222", "G07_STOIM")) : passed("KODD") = If(fromDt, "01_", "22_") & If(Normal(passed(If(fromDt, "G011", "G04"))) = "ИМ", "4", "3")
                 passed("D_DOC") = Date.ParseExact(TdsType.ToText(passed(number)).Split("/"c)(1), "ddMMyy", CultureInfo.InvariantCulture)
                 passed("VALP") = Lookup("VALW", "KOD_LAT", passed(If(fromDt, "G221", "G07_KOD")), "KOD")
+                passed("VALK") = Value(passed, "KVALK")
+                If Normal(passed("VALK")) = Normal(passed("VALP")) Then passed("SUMK") = passed("SUMP")
                 Dim instruction = Lookup("PS", "PS_ID", passed("PS_ID"), "PRIZ_138") : passed("PRIZ_138") = If(TypeOf instruction Is DBNull, "0", instruction)
             End If
             Dim current As Dictionary(Of String, Object) = Nothing

@@ -35,17 +35,19 @@ Public Class Jobs14_FtsTests
     End Function
 
     ''' <summary>An ES of 347-П about one statistical form, named and laid out as FTS sends it (ESSF_BNK); the form is
-    ''' numbered after the ES, or after the ES form (a correction of that ES's form).</summary>
-    Private Shared Function StatEs(folder As String, nEs As Long, regn As String, nPc As String, Optional form As Long = 0) As String
+    ''' numbered after the ES, or after the ES form (a correction of that ES's form); it annuls the form numbered after
+    ''' the ES cancel if given.</summary>
+    Private Shared Function StatEs(folder As String, nEs As Long, regn As String, nPc As String, Optional form As Long = 0, Optional cancel As Long = 0) As String
         Dim today = Date.Today
-        Dim regnum = "10702070/" & today.AddDays(-3).ToString("ddMMyy") & "/" & (If(form = 0, nEs, form) Mod 10000000).ToString("0000000")
+        Dim number = Function(n As Long) "10702070/" & today.AddDays(-3).ToString("ddMMyy") & "/" & (n Mod 10000000).ToString("0000000")
+        Dim regnum = number(If(form = 0, nEs, form))
         Dim name = "SF" & regnum.Replace("/", "_") & "_B_" & regn & "_0000_" & today.ToString("yy") & nEs.ToString("0000000000") & ".xml"
         Dim d = Function(x As Date) x.ToString("dd'/'MM'/'yyyy")
         Dim xml = "<?xml version=""1.0"" encoding=""windows-1251""?>" & vbCrLf &
             "<?xml-stylesheet type=""text/xsl"" href=""essf_bnk.xsl""?>" & vbCrLf &
             "<ESSF_BNK><N_ESSF>" & nEs & "</N_ESSF><D_ESSF>" & d(today) & "</D_ESSF><TIME_ESSF>10:00:00</TIME_ESSF>" &
             "<RCP_ESSF_REGN_B>" & regn & "</RCP_ESSF_REGN_B><RCP_ESSF_FIL_B>0000</RCP_ESSF_FIL_B><NFILE_ESSF>" & name & "</NFILE_ESSF>" &
-            "<REGNUM>" & regnum & "</REGNUM><REGNUM_CANCEL/><N_PC>" & nPc & "</N_PC><G04>ЭК</G04><G03_OGRN/><G03_INN>7701234567</G03_INN>" &
+            "<REGNUM>" & regnum & "</REGNUM>" & If(cancel = 0, "<REGNUM_CANCEL/>", "<REGNUM_CANCEL>" & number(cancel) & "</REGNUM_CANCEL>") & "<N_PC>" & nPc & "</N_PC><G04>ЭК</G04><G03_OGRN/><G03_INN>7701234567</G03_INN>" &
             "<G03_KPP>770101001</G03_KPP><G03_NAM>ООО «Экспортёр»</G03_NAM><G07_KOD>USD</G07_KOD><G07_STOIM>500.00</G07_STOIM>" &
             "<G06_KOD>276</G06_KOD><G08_KOD>643</G08_KOD><DATE_O>" & today.AddMonths(-1).ToString("MM'/'yyyy") & "</DATE_O><DATE_CANCEL/><DEL_SF/>" &
             "<UPD_SF>" & d(today.AddDays(-1)) & " 09:00:00</UPD_SF><OPER>Таможенник</OPER><TEL_OPER>100</TEL_OPER>" &
@@ -137,17 +139,17 @@ Public Class Jobs14_FtsTests
         Assert.Contains("Всего обработано ЭС    - 2", protocol)
 
         ' The PD the DT made, in its UK's PD list (ИМ: kind 01_4) and opened from it as the UK card's «Изменить» opens it:
-        ' the DT's number, date, currency and value.
+        ' the DT's number, date, currency and value, and the contract's currency.
         Dim nd = "10702070/" & Date.Today.AddDays(-3).ToString("ddMMyy") & "/" & ((nEs + 1) Mod 10000000).ToString("0000000")
         Dim pd = Rows(db.ConnectionString(), "UK_PD_SELECT", "@RESIDENT_ID", resident, "@PS_ID", uk).Rows.Cast(Of DataRow).Single()
         Assert.Equal("01_4", CStr(pd("KODD")))
         Dim shown As String = Nothing
-        Using answers = New ModalAnswers().Answer(Of FrmPDD)(Sub(d) shown = String.Join(" ", d.tbN_GTD.Text, d.tbD_DOC.Text, d.cmbVALP.Text, d.tbSUMP.Text))
+        Using answers = New ModalAnswers().Answer(Of FrmPDD)(Sub(d) shown = String.Join(" ", d.tbN_GTD.Text, d.tbD_DOC.Text, d.cmbVALP.Text, d.tbSUMP.Text, d.cmbVALK.Text))
             Using card As New FrmPDD(Action.Edit, resident, CInt(pd("PD_ID")), uk)
                 card.ShowDialog()
             End Using
         End Using
-        Assert.Equal(String.Join(" ", nd, Date.Today.AddDays(-3).ToString("dd.MM.yyyy"), "840", "1000,00"), shown)
+        Assert.Equal(String.Join(" ", nd, Date.Today.AddDays(-3).ToString("dd.MM.yyyy"), "840", "1000,00", "840"), shown)
     End Sub
 
     ' 14.7 Приём ЭС из ФТС России о статистических формах: as 14.1 for the statistical forms.
@@ -156,13 +158,19 @@ Public Class Jobs14_FtsTests
         ReadBCCASSET()
         Dim esDir = NewFolder("essf_"), kvitDir = NewFolder("kvit_"), protocols = NewFolder("prot_")
         Dim nEs = CLng(Date.Now.Ticks Mod 1000000000L) * 10
-        Dim nPc = "2402" & (nEs Mod 9000 + 1000) & "/1000/0000/1/1"
-        Dim resident = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Экспортёр»", "@NAMER_FOR_LIST", "ООО «Экспортёр»")
-        Dim uk = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", resident, "@N_PS", nPc)
+        ' The form's UK: one registered in its card on a contract of 1000 USD.
+        Dim resident, uk As Integer, nPc As String
+        Using jobs As New DocumentJobs(db)
+            uk = jobs.RegisterUK()
+            resident = jobs.ResidentID
+            nPc = CStr(jobs.Rows("PS_SELECT_BY_ID", "@PS_ID", uk).Rows(0)("N_PS"))
+        End Using
         Dim foreign = StatEs(esDir, nEs, "2000", nPc)
         Dim ours = StatEs(esDir, nEs + 1, "1000", nPc)
         ' A later ES of the FTS about the same form (its registration number) changes the PD the first one added.
         Dim corrected = StatEs(esDir, nEs + 2, "1000", nPc, nEs + 1)
+        ' A form of a new number annulling that one changes the same PD.
+        Dim annulling = StatEs(esDir, nEs + 3, "1000", nPc, 0, nEs + 1)
         Dim listed As New List(Of String)
         Dim main = MainWindow()
         Dim kept = {Common.gPathFromFTS_347PP_EM, Common.gPathToFTS_347PP_KVIT, Common.gPathProtokol}
@@ -191,7 +199,7 @@ Public Class Jobs14_FtsTests
             Common.gPathToFTS_347PP_KVIT = kept(1)
             Common.gPathProtokol = kept(2)
         End Try
-        Assert.Equal({foreign, ours, corrected}, listed.ToArray())
+        Assert.Equal({foreign, ours, corrected, annulling}, listed.ToArray())
 
         Dim details = Rows(db.ConnectionString(), "STAT_ARJ_FTS_DETAILS_SELECT").Rows.Cast(Of DataRow)
         Dim ourRow = details.Single(Function(r) r("NFILE_ESSF").ToString() = ours)
@@ -200,11 +208,11 @@ Public Class Jobs14_FtsTests
         Assert.Equal(New String() {}, Rows(db.ConnectionString(), "STAT_ES_ERROR_SELECT", "@STAT_ARJ_FTS_DETAILS_ID", ourRow("STAT_ARJ_FTS_DETAILS_ID")).Rows.Cast(Of DataRow).Select(Function(r) r("KOD").ToString()).ToArray())
         Assert.Equal({"16"}, Rows(db.ConnectionString(), "STAT_ES_ERROR_SELECT", "@STAT_ARJ_FTS_DETAILS_ID", foreignRow("STAT_ARJ_FTS_DETAILS_ID")).Rows.Cast(Of DataRow).Select(Function(r) r("KOD").ToString()).ToArray())
         ' The statistical form of the right bank's ES is stored for the UK of its number and that UK's client, with its G10
-        ' list, and makes the UK's PD, which its correction changes (one PD, of the correction).
+        ' list, and makes the UK's PD, which its correction and the form annulling it change (one PD, of the last).
         Dim form = Rows(db.ConnectionString(), "STAT_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("STAT_ARJ_FTS_DETAILS_ID").ToString() = CStr(ourRow("STAT_ARJ_FTS_DETAILS_ID")))
         Assert.Equal({nPc, CStr(resident), CStr(uk)}, {CStr(form("N_PC")), CStr(form("RESIDENT_ID")), CStr(form("PS_ID"))})
         Assert.Equal({"K-1"}, Rows(db.ConnectionString(), "STAT_G10_SELECT", "@STAT_ID", form("STAT_ID")).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("G10_NUMD"))).ToArray())
-        Dim correctedId = details.Single(Function(r) r("NFILE_ESSF").ToString() = corrected)("STAT_ARJ_FTS_DETAILS_ID")
+        Dim correctedId = details.Single(Function(r) r("NFILE_ESSF").ToString() = annulling)("STAT_ARJ_FTS_DETAILS_ID")
         Dim correction = Rows(db.ConnectionString(), "STAT_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("STAT_ARJ_FTS_DETAILS_ID").ToString() = CStr(correctedId))
         Assert.Equal({CStr(correction("STAT_ID"))}, Rows(db.ConnectionString(), "UK_PD_SELECT", "@PS_ID", uk).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("STAT_ID"))).ToArray())
 
@@ -219,9 +227,17 @@ Public Class Jobs14_FtsTests
         Next
         Dim protocol = File.ReadAllText(Directory.GetFiles(protocols).Single(), Text.Encoding.Default)
         Assert.Contains(esDir, protocol)
-        Assert.Contains("Всего обработано ЭС    - 3", protocol)
+        Assert.Contains("Всего обработано ЭС    - 4", protocol)
         ' The protocol names the PD the form added and the PD its correction changed, in that order.
         Assert.True(protocol.IndexOf("<<добавлен ПД>>") >= 0 AndAlso protocol.IndexOf("<<добавлен ПД>>") < protocol.IndexOf("<<изменен ПД>>"), protocol)
+        ' The PD opened as the UK card's «Изменить» opens it: in the contract's currency, of the form's value (not the contract's).
+        Dim shown As String = Nothing
+        Using answers = New ModalAnswers().Answer(Of FrmPDD)(Sub(d) shown = String.Join(" ", d.cmbVALP.Text, d.tbSUMP.Text, d.cmbVALK.Text, d.tbSUMK.Text))
+            Using card As New FrmPDD(Action.Edit, resident, CInt(Rows(db.ConnectionString(), "UK_PD_SELECT", "@PS_ID", uk).Rows(0)("PD_ID")), uk)
+                card.ShowDialog()
+            End Using
+        End Using
+        Assert.Equal("840 500,00 840 500,00", shown)
     End Sub
 
     ''' <summary>
