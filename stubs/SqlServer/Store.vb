@@ -271,13 +271,13 @@ Public Class SqlStore
             ' The PD holds the form's number, its date (the number's middle part), kind 22_4 (ИМ, goods brought in) or 22_3, the
             ' kinds the PD card leaves to this automatic load (FrmPDD.7.vb:1027-1031; a DT: 01_4 or 01_3), currency (G07_KOD; a DT's G221, by its letter code) and value (G07_STOIM; G222), under its UK's
             ' instruction (PRIZ_138 as the PD card counts it; none: 0), in its UK's contract currency (VALK), and where that is
-            ' the form's, of the form's value (SUMK; else the UK's contract answers it).
+            ' the form's, of the form's value (SUMK; else none: the contract's sum is not the PD's).
             If fromFts Then
                 passed("N_GTD") = passed(number) : passed("SUMP") = passed(If(fromDt, "G222", "G07_STOIM")) : passed("KODD") = If(fromDt, "01_", "22_") & If(Normal(passed(If(fromDt, "G011", "G04"))) = "ИМ", "4", "3")
                 passed("D_DOC") = Date.ParseExact(TdsType.ToText(passed(number)).Split("/"c)(1), "ddMMyy", CultureInfo.InvariantCulture)
                 passed("VALP") = Lookup("VALW", "KOD_LAT", passed(If(fromDt, "G221", "G07_KOD")), "KOD")
                 passed("VALK") = Value(passed, "KVALK")
-                If Normal(passed("VALK")) = Normal(passed("VALP")) Then passed("SUMK") = passed("SUMP")
+                passed("SUMK") = If(Normal(passed("VALK")) = Normal(passed("VALP")), passed("SUMP"), DBNull.Value)
                 Dim instruction = Lookup("PS", "PS_ID", passed("PS_ID"), "PRIZ_138") : passed("PRIZ_138") = If(TypeOf instruction Is DBNull, "0", instruction)
             End If
             Dim current As Dictionary(Of String, Object) = Nothing
@@ -2702,12 +2702,13 @@ Public Class SqlStore
             If version IsNot Nothing Then Return Cell(version, column)
         End If
         ' A row of a UK's records (PS_ID) answers the UK's number and date, and, under no contract of its own, the UK's
-        ' contract (DOG_ID, DOG_NPP) and its columns, as the UK row answers them.
+        ' contract (DOG_ID, DOG_NPP) and its columns (but SUMK where the row keeps its own, even NULL: a PD's or payment's sum
+        ' in the contract's currency), as the UK row answers them.
         Dim uk = If(TypeOf Cell(r, "PS_ID") Is DBNull OrElse Not tables.ContainsKey("PS"), Nothing,
                     tables("PS").Rows.FirstOrDefault(Function(x) Normal(Cell(x, "PS_ID")) = Normal(Cell(r, "PS_ID"))))
         If uk IsNot Nothing AndAlso uk IsNot r Then
             If UkColumns.Contains(column.ToUpperInvariant()) Then Return Cell(uk, column)
-            If TypeOf Cell(r, "DOG_ID") Is DBNull AndAlso (ContractColumns.Contains(column.ToUpperInvariant()) OrElse {"DOG_ID", "DOG_NPP"}.Contains(column.ToUpperInvariant())) Then Return Value(uk, column)
+            If TypeOf Cell(r, "DOG_ID") Is DBNull AndAlso Not (column.ToUpperInvariant() = "SUMK" AndAlso r.ContainsKey(column)) AndAlso (ContractColumns.Contains(column.ToUpperInvariant()) OrElse {"DOG_ID", "DOG_NPP"}.Contains(column.ToUpperInvariant())) Then Return Value(uk, column)
         End If
         ' A row that refers to a PD (PD_ID) and keeps no such column answers the PD's certificate and document.
         If PdColumns.Contains(column.ToUpperInvariant()) AndAlso Not r.ContainsKey(column) AndAlso Not TypeOf Cell(r, "PD_ID") Is DBNull AndAlso tables.ContainsKey("SPR_CONFIRM") Then
