@@ -286,6 +286,18 @@ Public Class SqlStore
             ' The report forms' bank lists: BANKS_SELECT_WITH_MARK answers every bank marked, ..._WITHOUT_MARK none.
             Dim mark As Object = If(name.EndsWith("_WITHOUT_MARK"), CObj(False), If(name.EndsWith("_WITH_MARK"), CObj(True), Nothing))
 
+            ' A key of parts led by the bank (a bank's month: F664_TUNER's balance of a currency and account type) is given
+            ' whole by the caller: an insert onto a key already kept, or a change onto another row's key, is a duplicate (RC 30,
+            ' FrmTuner664D's «Дублирование информации»).
+            If (verb = "INSERT" OrElse verb = "UPDATE") AndAlso key IsNot Nothing AndAlso key.StartsWith("BANK_ID+") Then
+                Dim changed = If(verb = "UPDATE", t.Rows.Where(Function(r) IsKeyRow(r, passed, key)).ToList(), New List(Of Dictionary(Of String, Object)))
+                Dim moved = passed.Where(Function(kv) Not kv.Key.EndsWith("_ORIGINAL")).ToDictionary(Function(kv) kv.Key, Function(kv) kv.Value, StringComparer.OrdinalIgnoreCase)
+                If t.Rows.Any(Function(r) Not changed.Contains(r) AndAlso IsKeyRow(r, moved, key)) Then
+                    Dim duplicate = StatusAnswer(30)
+                    duplicate.Status = 30
+                    Return duplicate
+                End If
+            End If
             Select Case verb
                 Case "SELECT", "SEL"
                     Dim rows = t.Rows.Where(Function(r) Matches(r, passed, t) AndAlso narrow(r)).ToList()
@@ -311,14 +323,6 @@ Public Class SqlStore
                     For Each kv In passed
                         If Not IsStatus(kv.Key) Then current(kv.Key) = Typed(kv.Key, kv.Value)
                     Next
-                    ' A key of parts led by the bank (a bank's month: F664_TUNER's balance of a currency and account type) is given
-                    ' whole by the caller: one already kept is a duplicate (RC 30, FrmTuner664D's «Дублирование информации»); so is
-                    ' a change onto another row's key.
-                    If key IsNot Nothing AndAlso key.StartsWith("BANK_ID+") AndAlso t.Rows.Any(Function(r) IsKeyRow(r, passed, key)) Then
-                        Dim duplicate = StatusAnswer(30)
-                        duplicate.Status = 30
-                        Return duplicate
-                    End If
                     ' A key of parts hands out its first part; led by the bank (a bank's month), the caller gives it whole.
                     If key IsNot Nothing AndAlso key.Contains("+") Then key = If(key.StartsWith("BANK_ID+"), Nothing, key.Split("+"c)(0))
                     If key IsNot Nothing Then
@@ -353,12 +357,6 @@ Public Class SqlStore
                     End If
                 Case "UPDATE", "SET", "DELETE", "CLOSE", "AUTHORISE"
                     Dim rows = t.Rows.Where(Function(r) IsKeyRow(r, passed, key)).ToList()
-                    Dim moved = passed.Where(Function(kv) Not kv.Key.EndsWith("_ORIGINAL")).ToDictionary(Function(kv) kv.Key, Function(kv) kv.Value, StringComparer.OrdinalIgnoreCase)
-                    If verb = "UPDATE" AndAlso key IsNot Nothing AndAlso key.StartsWith("BANK_ID+") AndAlso t.Rows.Any(Function(r) Not rows.Contains(r) AndAlso IsKeyRow(r, moved, key)) Then
-                        Dim duplicate = StatusAnswer(30)
-                        duplicate.Status = 30
-                        Return duplicate
-                    End If
                     ' A journal's «Удалить все» (UVED_*_LOG_DELETE) removes the rows its list shows, «Действия» @TYPE too.
                     If name.StartsWith("UVED_") AndAlso name.EndsWith("_LOG_DELETE") Then rows = rows.Where(Filtered(name.Replace("_DELETE", "_SELECT"), Function(r) True, passed)).ToList()
                     For Each r In rows
