@@ -641,7 +641,7 @@ Partial Public Class FrmSTAT_ES
                     " @G06_KOD          = @G06_KOD, " & _
                     " @G08_KOD          = @G08_KOD, " & _
                     " @DATE_O           = @DATE_O, " & _
-                    " @DATE_CANCEL      = " & IIf(sDATE_CANCEL.Trim.Length = 0, "NULL", FormatDateForSQL6(sDATE_CANCEL)) & ", " & _
+                    " @DATE_CANCEL      = " & IIf(sDATE_CANCEL.Trim.Length = 0, "NULL", FormatDateForSQL(sDATE_CANCEL)) & ", " & _
                     " @DEL_SF           = @DEL_SF, " & _
                     " @UPD_SF" & vbTab & "        = " & FormatDateForSQL3(sUPD_SF_DOT) & ", " & _
                     " @RESIDENT_ID  = 0," & _

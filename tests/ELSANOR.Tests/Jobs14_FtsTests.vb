@@ -36,7 +36,7 @@ Public Class Jobs14_FtsTests
 
     ''' <summary>An ES of 347-П about one statistical form, named and laid out as FTS sends it (ESSF_BNK); the form is
     ''' numbered after the ES, or after the ES form (a correction of that ES's form); it annuls the form numbered after
-    ''' the ES cancel if given.</summary>
+    ''' the ES cancel if given, on the day before.</summary>
     Private Shared Function StatEs(folder As String, nEs As Long, regn As String, nPc As String, Optional form As Long = 0, Optional cancel As Long = 0) As String
         Dim today = Date.Today
         Dim number = Function(n As Long) "10702070/" & today.AddDays(-3).ToString("ddMMyy") & "/" & (n Mod 10000000).ToString("0000000")
@@ -49,7 +49,7 @@ Public Class Jobs14_FtsTests
             "<RCP_ESSF_REGN_B>" & regn & "</RCP_ESSF_REGN_B><RCP_ESSF_FIL_B>0000</RCP_ESSF_FIL_B><NFILE_ESSF>" & name & "</NFILE_ESSF>" &
             "<REGNUM>" & regnum & "</REGNUM>" & If(cancel = 0, "<REGNUM_CANCEL/>", "<REGNUM_CANCEL>" & number(cancel) & "</REGNUM_CANCEL>") & "<N_PC>" & nPc & "</N_PC><G04>ЭК</G04><G03_OGRN/><G03_INN>7701234567</G03_INN>" &
             "<G03_KPP>770101001</G03_KPP><G03_NAM>ООО «Экспортёр»</G03_NAM><G07_KOD>USD</G07_KOD><G07_STOIM>500.00</G07_STOIM>" &
-            "<G06_KOD>276</G06_KOD><G08_KOD>643</G08_KOD><DATE_O>" & today.AddMonths(-1).ToString("MM'/'yyyy") & "</DATE_O><DATE_CANCEL/><DEL_SF/>" &
+            "<G06_KOD>276</G06_KOD><G08_KOD>643</G08_KOD><DATE_O>" & today.AddMonths(-1).ToString("MM'/'yyyy") & "</DATE_O>" & If(cancel = 0, "<DATE_CANCEL/>", "<DATE_CANCEL>" & d(today.AddDays(-1)) & "</DATE_CANCEL>") & "<DEL_SF/>" &
             "<UPD_SF>" & d(today.AddDays(-1)) & " 09:00:00</UPD_SF><OPER>Таможенник</OPER><TEL_OPER>100</TEL_OPER>" &
             "<G10><G10_REC><G10_NAMD>Контракт</G10_NAMD><G10_NUMD>K-1</G10_NUMD><G10_DATD>" & d(today.AddDays(-30)) & "</G10_DATD></G10_REC></G10></ESSF_BNK>"
         File.WriteAllText(Path.Combine(folder, name), xml, Text.Encoding.Default)
@@ -215,6 +215,8 @@ Public Class Jobs14_FtsTests
         Dim correctedId = details.Single(Function(r) r("NFILE_ESSF").ToString() = annulling)("STAT_ARJ_FTS_DETAILS_ID")
         Dim correction = Rows(db.ConnectionString(), "STAT_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("STAT_ARJ_FTS_DETAILS_ID").ToString() = CStr(correctedId))
         Assert.Equal({CStr(correction("STAT_ID"))}, Rows(db.ConnectionString(), "UK_PD_SELECT", "@PS_ID", uk).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("STAT_ID"))).ToArray())
+        ' The annulling form keeps the day it annuls on (its DATE_CANCEL, dd/MM/yyyy in the ES).
+        Assert.Equal(Of Object)(Date.Today.AddDays(-1), correction("DATE_CANCEL"))
 
         For Each row In {ourRow, foreignRow}
             Dim kvit = Path.Combine(kvitDir, CStr(Rows(db.ConnectionString(), "STAT_ARJ_FTS_DETAILS_SELECT", "@NFILE_ESSF", row("NFILE_ESSF")).Rows(0)("KVIT_FILENAME")))
