@@ -592,7 +592,7 @@ Public Module MDI
         Select Case form
             Case MDIForm.UpolnomB : FrmMDI_UPOLNOM_B.RefreshUpolnomB(RowSelect.NewRow, UPOLNOMB_ID)
             Case MDIForm.Groups : FrmMDI_GROUPS.RefreshGroups(RowSelect.Key, GROUP_ID)
-            Case MDIForm.Residents : SelectResident(RESIDENT_ID.GetValueOrDefault)
+            Case MDIForm.Residents : SelectResident(RESIDENT_ID.GetValueOrDefault) : FrmMDI_GROUPS.RefreshGroups(RowSelect.Key, CurrentID.GROUP_ID)
             Case MDIForm.UpolnomR : FrmMDI_UPOLNOM_R.RefreshUpolnomR(RowSelect.NewRow, UPOLNOMR_ID)
             Case MDIForm.Scheta : FrmMDI_SCHET.RefreshSchet(RowSelect.NewRow, SCHET_ID)
             Case MDIForm.InPart : FrmMDI_IN_PART.RefreshInPart(RowSelect.NewRow, PARTNER_ID)

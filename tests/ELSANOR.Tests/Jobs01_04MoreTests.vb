@@ -153,14 +153,20 @@ Public Class Jobs01_04MoreTests
         End Try
     End Sub
 
-    ' 3.3 Клиенты Банка → Клиенты Банка → «Добавить»: the client card writes a new legal entity.
+    ' 3.3 Клиенты Банка → Клиенты Банка → «Добавить»: the client card writes a new legal entity; the groups register
+    ' counts it in «Все Клиенты Банка» at once.
     <Fact>
     Public Sub ClientCard_AddsAClient()
         Dim texts As List(Of String) = Nothing
         Dim inn = "77" & New Random().Next(10000000, 99999999)
+        Dim counts As New List(Of Integer)
         Dim main = MainWindow()
         Try
             ShowMain(main)
+            Run(main, "mnuGroups_Click")
+            Dim groups = DirectCast(main.GetMDIForm(MDI.MDIForm.Groups), MDI.IMDI)
+            Dim all = Sub() counts.Add(CInt(groups.Table.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("GROUP_ID").Value) = -1).Cells("RESIDENTS_COUNT").Value))
+            all()
             Run(main, "mnuResidents_Click")
             Using answers = New ModalAnswers With {.Yes = True}
                 answers.Answer(Of FrmRESIDENT)(
@@ -176,9 +182,11 @@ Public Class Jobs01_04MoreTests
                 DirectCast(main.GetMDIForm(MDI.MDIForm.Residents), MDI.IMDI).Add()
                 texts = answers.Texts
             End Using
+            all()
         Finally
             CloseMainWindow()
         End Try
+        Assert.Equal(counts(0) + 1, counts(1))
         Dim found = Rows(db.ConnectionString(), "RESIDENTS_SELECT").Rows.Cast(Of DataRow).Where(Function(r) r("INN").ToString() = inn).ToList()
         Assert.True(found.Count = 1, String.Join(" | ", texts))
         Dim saved = found(0)
