@@ -149,6 +149,7 @@ Public Class SqlStore
             If name = "VIOLATIONS_CHECK_RESIDENTS_TYPE" Then Return ClientsWithoutTypeOrResidence(args)
             If name = "F664_4_PERIOD_CALC_R1" Then Return PeriodSectionI(args, False)
             If name = "F664_4_CALC_R1" Then FixedReport(args) : PeriodSectionI(args, True)
+            If name.EndsWith("_FILL_PREVIOUS") AndAlso args.Any(Function(a) a.Name.Equals("MONTH", StringComparison.OrdinalIgnoreCase)) Then Return FilledFromPrevious(name.Substring(0, name.Length - "_FILL_PREVIOUS".Length), args)
             ' A VBK logged as sent to the Bank of Russia is stamped with the time it was logged, a statistical form received
             ' (STAT_INSERT) with the time it is stored (D_LOAD).
             ' A notice logged in a journal of letters and notices (UVED_*_LOG_INSERT) is stamped with the time it is made when its generator passes none.
@@ -2656,6 +2657,7 @@ Public Class SqlStore
             Case "NAMEV"
                 Dim code = Value(r, "KVALK")
                 If TypeOf code Is DBNull AndAlso TypeOf Cell(r, "KODV") Is DBNull Then code = Cell(r, "VALK") ' a tranche's currency (UK_TRANSH)
+                If TypeOf code Is DBNull AndAlso TypeOf Cell(r, "KODV") Is DBNull Then code = Cell(r, "KVAL") ' a 0409664 balance's (F664_TUNER, F664_PERIOD_TUNER)
                 Return Lookup("VALW", "KOD", If(TypeOf code Is DBNull, Cell(r, "KODV"), code), "NAMEV")
             Case "KODV_NAME"
                 Return Lookup("VALW", "KOD", Cell(r, "KODV"), "NAMEV")
@@ -3535,6 +3537,26 @@ Public Class SqlStore
         Dim res = StatusAnswer(0)
         res.Outputs("RC") = 0
         Return res
+    End Function
+
+    ''' <summary>A *_FILL_PREVIOUS of a month (F664_TUNER_FILL_PREVIOUS: «Заполнить информацией из предыдущего отчётного
+    ''' периода» of FrmTuner664) copies the bank's rows of the month before @YEAR, @MONTH (January's: December of the year
+    ''' before) into that month, a row of the same key replaced; RC 30 (nothing found) when that month has none.</summary>
+    Private Function FilledFromPrevious(tableName As String, args As List(Of SqlArg)) As CallResult
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim t As Table = Nothing
+        Dim before = New Date(CInt(Amount(passed("YEAR"))), CInt(Amount(passed("MONTH"))), 1).AddMonths(-1)
+        Dim rows = If(tables.TryGetValue(tableName, t), t.Rows.Where(Function(r) Normal(Cell(r, "BANK_ID")) = Normal(passed("BANK_ID")) AndAlso
+                                                                            Normal(Cell(r, "YEAR")) = Normal(before.Year) AndAlso Normal(Cell(r, "MONTH")) = Normal(before.Month)).ToList(), Nothing)
+        If rows Is Nothing OrElse rows.Count = 0 Then Return StatusAnswer(30)
+        Dim parts = keys(tableName).Split("+"c)
+        For Each r In rows
+            Dim copy As New Dictionary(Of String, Object)(r, StringComparer.OrdinalIgnoreCase)
+            copy("YEAR") = passed("YEAR") : copy("MONTH") = passed("MONTH")
+            t.Rows.RemoveAll(Function(x) parts.All(Function(k) Normal(Cell(x, k)).Replace(ChrW(0), "") = Normal(Cell(copy, k)).Replace(ChrW(0), "")))
+            AddRow(tableName, t, copy)
+        Next
+        Return StatusAnswer(0)
     End Function
 
     ''' <summary>F664_4_CALC_R1 with a @DATE_FIX (the 0409664 report of a month formed with «Зафиксировать состояние

@@ -386,7 +386,9 @@ Public Class Jobs11_CalcReportsTests
     ' 11.4 0409664 opening balances: the balances form for a month with none yet (as «Заполнить остатки на начало
     ' отчётного периода» of the 0409664 forms opens it), «Добавить» a currency's balance; it is saved for that month
     ' and listed. A second currency added, then «Изменить» on it and «Удалить» on the first: only the row chosen changes
-    ' or goes. The first currency added again (no account type either) is refused as a duplicate.
+    ' or goes. The first currency added again (no account type either) is refused as a duplicate. «Заполнить информацией
+    ' из предыдущего отчётного периода» in January copies December's balances (of the year before) into it, listed with
+    ' their currencies' names.
     <Fact>
     Public Sub F664OpeningBalances_AddsTheCurrencysBalanceForTheMonth()
         Dim listed = -1
@@ -430,6 +432,35 @@ Public Class Jobs11_CalcReportsTests
         Dim saved = Rows(db.ConnectionString(), "F664_TUNER_SELECT", "@YEAR", "2019", "@MONTH", "03").Rows.Cast(Of DataRow)().Where(Function(r) CStr(r("KVAL")) = "756" OrElse CStr(r("KVAL")) = "826").ToList()
         Assert.Equal({"826 350"}, saved.Select(Function(r) CStr(r("KVAL")) & " " & Convert.ToDecimal(r("REST_BEGIN")).ToString("0")))
         Assert.Equal(1, listed)
+
+        Dim december = {"840", "999", "978", "50"}, filled As New List(Of String)
+        n = 0
+        Using answers = New ModalAnswers()
+            answers.Answer(Of FrmTuner664)(
+                Sub(f)
+                    If Tuner664_Month = "12" Then f.btnAdd.PerformClick() : f.btnAdd.PerformClick() : Return
+                    f.btnRecalcRest.PerformClick()
+                    For i = 0 To Count_664_TUNER - 1
+                        filled.Add(String.Join(" ", FrmTuner664.FGrid.Item(i, 0), FrmTuner664.FGrid.Item(i, 1), Convert.ToDecimal(FrmTuner664.FGrid.Item(i, 2)).ToString("0")))
+                    Next
+                End Sub).
+            Answer(Of FrmTuner664D)(
+                Sub(f)
+                    f.tbKVAL.Text = december(n)
+                    f.tbREST.Text = december(n + 1)
+                    n += 2
+                    f.btnSave.PerformClick()
+                End Sub)
+            For Each period In {"2017 12", "2018 01"}
+                Tuner664_Year = period.Split(" "c)(0)
+                Tuner664_Month = period.Split(" "c)(1)
+                Using form As New FrmTuner664()
+                    form.ShowDialog()
+                End Using
+            Next
+            Assert.Contains(answers.Texts, Function(t) t.Contains("Изменения внесены в базу данных"))
+        End Using
+        Assert.Equal({"840 Доллар США 999", "978 Евро 50"}, filled)
     End Sub
 
     ' 11.9 0409402 → report: the month's calculated lines are shown in the report of that period (an empty form is
