@@ -359,6 +359,11 @@ Public Class SqlStore
                     Dim rows = t.Rows.Where(Function(r) IsKeyRow(r, passed, key)).ToList()
                     ' A journal's «Удалить все» (UVED_*_LOG_DELETE) removes the rows its list shows, «Действия» @TYPE too.
                     If name.StartsWith("UVED_") AndAlso name.EndsWith("_LOG_DELETE") Then rows = rows.Where(Filtered(name.Replace("_DELETE", "_SELECT"), Function(r) True, passed)).ToList()
+                    ' A summary notice (its journal counts X_COUNT) goes whole: every row of its client and DATE_MAKE (Notice).
+                    If name.StartsWith("UVED_") AndAlso name.EndsWith("_LOG_DELETE") AndAlso procs(name.Replace("_DELETE", "_SELECT")).Sets(0).Any(Function(c) c.EndsWith("_COUNT")) Then
+                        Dim notices = New HashSet(Of String)(rows.Select(AddressOf Notice))
+                        rows = t.Rows.Where(Function(r) notices.Contains(Notice(r))).ToList()
+                    End If
                     For Each r In rows
                         Select Case verb
                             Case "UPDATE", "SET"
@@ -414,6 +419,7 @@ Public Class SqlStore
             If (name = "U4512_LIST_ECVT" OrElse name = "U4512_LIST_ECKR") AndAlso res.Sets.Count > 0 Then CopyExtensions(res.Sets(0))
             If name.EndsWith("_DETAILS_SELECT_WITH_KVIT_FNS") AndAlso res.Sets.Count > 0 Then MessagesWithArchive(name, res.Sets(0), passed)
             If selected IsNot Nothing Then ArchiveJournal(name, res.Sets(0))
+            If name.StartsWith("UVED_") AndAlso name.EndsWith("_LOG_SELECT") AndAlso selected IsNot Nothing Then OnePerNotice(res.Sets(0), selected)
 
             ' Every other result set, and every set of the other verbs, is one row of the status answer.
             Dim firstExtra = If(verb = "SELECT" OrElse verb = "SEL", 1, 0)
@@ -569,8 +575,8 @@ Public Class SqlStore
 
     ''' <summary>The row of the passed key; without a known key, the row of every passed *_ID.</summary>
     Private Shared Function IsKeyRow(r As Dictionary(Of String, Object), passed As Dictionary(Of String, Object), key As String) As Boolean
-        ' A key passed as NULL (delete by the journal's filter): the other keys filter, a NULL one skipping its condition.
-        Dim byFilter = key IsNot Nothing AndAlso passed.ContainsKey(key) AndAlso TypeOf passed(key) Is DBNull
+        ' A key passed as NULL or not at all (delete by the journal's filter): the other keys filter, a NULL one skipping its condition.
+        Dim byFilter = key IsNot Nothing AndAlso (Not passed.ContainsKey(key) OrElse TypeOf passed(key) Is DBNull)
         ' A key of parts (a contract's DOG_ID+DOG_NPP): the row of every part passed, all versions when only the first is; a
         ' part passed also as <part>_ORIGINAL (a change of the part itself) by that; NULL and '' the same.
         Dim part = Function(k As String) Normal(If(passed.ContainsKey(k & "_ORIGINAL"), passed(k & "_ORIGINAL"), passed(k))).Replace(ChrW(0), "")
@@ -2489,6 +2495,11 @@ Public Class SqlStore
         If name.StartsWith("UVED_") AndAlso name.EndsWith("_LOG_SELECT") Then
             Dim done = take("TYPE")
             If done = "1" OrElse done = "2" Then rules.Add(Function(r) Normal(Cell(r, If(done = "1", "PRINT_FLAG", "FILE_FLAG"))) = "1")
+            ' «Пользователь» (@UID_NAME) the notices that user made; @DATE_MAKE_BEG..@DATE_MAKE_END by the range rule below, the
+            ' end sent as the next day's midnight (DATE_MAKE holds the time) ending the day before.
+            Dim user = take("UID_NAME"), till = take("DATE_MAKE_END")
+            If user IsNot Nothing Then rules.Add(Function(r) Normal(Computed("UID_NAME", r)) = user)
+            If till IsNot Nothing Then passed("DATE_MAKE_END") = TdsType.ToDate(till).AddDays(-1)
         End If
         ' VIDOP_SELECT @TYPE (Read_VIDOP_DS_2): 1 the operation codes used in payments under contracts, 2 under credit agreements,
         ' leaving out those whose flag the codes' tuner (FrmTunerVIDOP: KODOP_FOR_KONTRAKT, KODOP_FOR_KREDIT) removed; 0 all.
@@ -2520,7 +2531,7 @@ Public Class SqlStore
                 passed.Remove(k.Substring(0, k.Length - 4))
             Next
         End If
-        If name.StartsWith("OPLATA_SELECT") OrElse name.StartsWith("FIND_") OrElse CheckReports.Contains(name) Then
+        If name.StartsWith("OPLATA_SELECT") OrElse name.StartsWith("FIND_") OrElse CheckReports.Contains(name) OrElse (name.StartsWith("UVED_") AndAlso name.EndsWith("_LOG_SELECT")) Then
             For Each k In passed.Keys.Where(Function(x) x.EndsWith("_BEG") OrElse x.EndsWith("_END") OrElse x.EndsWith("_LIST") OrElse x.EndsWith("_S") OrElse x.EndsWith("_PO")).ToList()
                 Dim bound = passed(k), column = k.Substring(0, k.LastIndexOf("_"c))
                 passed.Remove(k)
@@ -3396,6 +3407,25 @@ Public Class SqlStore
         Dim res As New CallResult()
         res.Sets.Add(rs)
         Return res
+    End Function
+
+    ''' <summary>A summary notice's journal (UVED_*_LOG_SELECT answering a count X_COUNT of payments, DT, forms or UK) lists each
+    ''' notice once, its generator logging one row per item: the first, with their number.</summary>
+    Private Shared Sub OnePerNotice(rs As ResultSet, rows As List(Of Dictionary(Of String, Object)))
+        Dim count = rs.Columns.FindIndex(Function(c) c.EndsWith("_COUNT"))
+        If count < 0 Then Return
+        Dim notices = rows.Select(AddressOf Notice).ToList(), seen As New HashSet(Of String)
+        For i = 0 To rs.Rows.Count - 1
+            rs.Rows(i)(count) = notices.Where(Function(n) n = notices(i)).Count()
+        Next
+        Dim kept = rs.Rows.Where(Function(r, i) seen.Add(notices(i))).ToList()
+        rs.Rows.Clear() : rs.Rows.AddRange(kept)
+    End Sub
+
+    ''' <summary>The summary notice a journal's row belongs to: one client's rows logged at one moment (DATE_MAKE, taken once per
+    ''' notice by its generator).</summary>
+    Private Shared Function Notice(r As Dictionary(Of String, Object)) As String
+        Return Normal(Cell(r, "RESIDENT_ID")) & "/" & Normal(Cell(r, "DATE_MAKE"))
     End Function
 
     ''' <summary>SPR_CONFIRM_SELECT_SPD / SPR_VAL_OPR_SELECT_SVO list certificates, not their PD / operations: one row per

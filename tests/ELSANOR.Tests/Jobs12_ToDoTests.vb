@@ -152,6 +152,58 @@ Public Class Jobs12_ToDoTests
         Assert.Empty(Rows(db.ConnectionString(), "UVED_RUB_LOG_SELECT").Rows.Cast(Of DataRow).Where(Function(r) CInt(r("OPL_ID")) = payment))
     End Sub
 
+    ' 12.23 Журнал формирования сводных уведомлений о поступлениях валюты РФ: a notice, logged as its generator logs it
+    ' (FrmUVED_ALL_RUB: a row per payment, one time made), is listed once with its number of payments; «Пользователь» and
+    ' the dates narrow the list; «Удалить» removes the current notice, «Удалить все» with «< все >» the rest.
+    <Fact>
+    Public Sub SummaryNoticeJournal_ListsANoticeOnceAndDeletes()
+        Dim client = SavedClient(db.ConnectionString(), "ООО «Сводный журнал»")
+        Dim payments = {1, 2}.Select(Function(n) Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@NPP", n, "@DIRECTION", 1,
+                                                        "@KODOP", "10100", "@VALP", "643", "@SUMP", 100D, "@D_REFER", Date.Today, "@N_REFER", "ПП-С" & n, "@PRIZ_138", "2")).ToArray()
+        ' The second notice, of one payment, made by another user.
+        For Each notice In {New With {.Made = Date.Now.AddSeconds(-10), .Uid = BCCAS.Current.User.UID, .Paid = payments},
+                            New With {.Made = Date.Now.AddSeconds(-5), .Uid = BCCAS.Current.User.UID + 100, .Paid = {payments(0)}}}
+            For Each payment In notice.Paid
+                Rows(db.ConnectionString(), "UVED_ALL_RUB_LOG_INSERT", "@RESIDENT_ID", client, "@OPL_ID", payment, "@DATE_MAKE", notice.Made, "@UID", notice.Uid,
+                     "@PRINT_FLAG", 1, "@FILE_FLAG", DBNull.Value, "@FILE_NAME", "svod.doc", "@RC", 0)
+            Next
+        Next
+        Dim listed As New List(Of Integer())
+        Dim main = MainWindow()
+        Using answers = New ModalAnswers With {.Yes = True}
+            answers.Answer(Of FrmUVED_ALL_RUB_LOG)(
+                Sub(f)
+                    Dim ours = Function() f.GridDoc.Rows.Cast(Of DataGridViewRow).Where(Function(r) r.Cells("NAMER").FormattedValue.ToString().Trim() = "ООО «Сводный журнал»").ToList()
+                    Dim filter = Sub(user As String, since As Date?, till As Date?)
+                                     f.cmbUSER.SelectedIndex = f.cmbUSER.Items.Cast(Of Object).ToList().FindIndex(Function(x) x.ToString() = user)
+                                     f.tbDATE_MAKE_C.Text = If(since.HasValue, since.Value.ToString("dd.MM.yyyy"), "")
+                                     f.tbDATE_MAKE_PO.Text = If(till.HasValue, till.Value.ToString("dd.MM.yyyy"), "")
+                                     f.BtnFilter.PerformClick()
+                                     listed.Add(ours().Select(Function(r) CInt(r.Cells("OPL_COUNT").Value)).ToArray())
+                                 End Sub
+                    filter("< все >", Nothing, Nothing)
+                    filter("Пользователь", Nothing, Nothing)
+                    filter("< все >", Date.Today.AddDays(1), Nothing)
+                    filter("< все >", Nothing, Date.Today.AddDays(-1))
+                    filter("< все >", Date.Today, Date.Today)
+                    f.GridDoc.CurrentCell = ours().First().Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+                    f.BtnDel.PerformClick()
+                    listed.Add(ours().Select(Function(r) CInt(r.Cells("OPL_COUNT").Value)).ToArray())
+                    filter("< все >", Nothing, Nothing)
+                    f.BtnDelAll.PerformClick()
+                End Sub)
+            Try
+                Run(main, "MnuUVED_ALLRUB_LOG_Click")
+            Finally
+                CloseMainWindow()
+            End Try
+            Assert.Equal(2, answers.Texts.Where(Function(t) t.Contains("Изменения внесены в базу данных.")).Count())
+        End Using
+        ' Listed: all, «Пользователь», from tomorrow, till yesterday, today, after «Удалить», all again.
+        Assert.Equal({"2 1", "2", "", "", "2 1", "1", "1"}, listed.Select(Function(x) String.Join(" ", x)))
+        Assert.Empty(Rows(db.ConnectionString(), "UVED_ALL_RUB_LOG_SELECT").Rows.Cast(Of DataRow).Where(Function(r) CInt(r("RESIDENT_ID")) = client))
+    End Sub
+
     ' 12.24 Настройка имени файла уведомления: the saved free text goes to the settings file.
     <Fact>
     Public Sub NoticeFileNameTuner_SavesToTheSettingsFile()
