@@ -195,15 +195,23 @@ Public Class SqlStore
             For Each a In args
                 If Not a.Name.StartsWith("#") Then passed(a.Name) = a.Value
             Next
+            ' A filter value sent quoted inside its parameter ("'2'": the 4498-У journal's status, for the IN (...) its procedure
+            ' builds) is read without its quotes, as @PR_N_RAZDEL_VBK is (DocumentsOfSubsection).
+            If verb = "SELECT" Then
+                For Each k In passed.Keys.Where(Function(x) TypeOf passed(x) Is String AndAlso Text.RegularExpressions.Regex.IsMatch(CStr(passed(x)), "^'[^']*'$")).ToList()
+                    passed(k) = CStr(passed(k)).Trim("'"c)
+                Next
+            End If
             ' *_DELETE_REPLY (and U4498_ARHOS_DETAILS_DELETE_KVIT) delete the reply stored on the keyed row, not the row: the
-            ' file, its name and date the loaders wrote are cleared.
+            ' file, its name and date the loaders wrote are cleared, and its operator (OPER, TEL_OPER) where the row keeps one.
             ' U4498_ARHOS_KVIT_UPDATE sets the archive's notice as passed: a part not passed is cleared («Удалить информацию ИЭС»
             ' passes none; a save sends the stored notice again).
-            Dim replyCleared = If(name.EndsWith("_DELETE_REPLY"), {"REPLY", "REPLY_FILENAME", "D_REPLY"}, If(name.EndsWith("_DELETE_KVIT"), {"KVIT", "KVIT_FILENAME", "KVIT_DATE"},
+            Dim replyCleared = If(name.EndsWith("_DELETE_REPLY"), {"REPLY", "REPLY_FILENAME", "D_REPLY", "OPER", "TEL_OPER"}, If(name.EndsWith("_DELETE_KVIT"), {"KVIT", "KVIT_FILENAME", "KVIT_DATE"},
                                If(name = "U4498_ARHOS_KVIT_UPDATE", {"KVIT", "KVIT_FILENAME", "KVIT_FILEPATH", "KVIT_DATE", "KVIT_REZ_ARH", "KVIT_OPER", "KVIT_TEL_OPER", "PRIM"}, Nothing)))
             If replyCleared IsNot Nothing Then
                 verb = "UPDATE"
-                For Each c In replyCleared.Where(Function(x) Not passed.ContainsKey(x))
+                For Each c In replyCleared.Where(Function(x) Not passed.ContainsKey(x) AndAlso (Not x.EndsWith("OPER") OrElse tables.ContainsKey(tableName) AndAlso
+                                                     tables(tableName).Columns.Contains(If(fns, x & "_FNS", x), StringComparer.OrdinalIgnoreCase)))
                     passed(c) = DBNull.Value
                 Next
             End If
@@ -348,6 +356,13 @@ Public Class SqlStore
                         current("NPP_VBK") = CInt(1 + t.Rows.Where(Function(x) Normal(Cell(x, "PS_ID")) = Normal(Cell(current, "PS_ID"))).Select(Function(x) Amount(Cell(x, "NPP_VBK"))).DefaultIfEmpty(0).Max())
                     End If
                     If name = "PR211_ARJ_INSERT" Then FnsArchiveName(t, current, passed)
+                    ' An archive inserted without its status (the PR_KVITOK its journal reads: 4512-У, 172-У, 788-П, the FTS/FNS bank
+                    ' archives' STATUS_CHECK) is sent: 0, «Отправлен» in the journal's filter and in the combo it saves from.
+                    Dim listing As ProcInfo = Nothing
+                    If procs.TryGetValue(tableName & "_SELECT", listing) AndAlso listing.Sets.Count > 0 AndAlso listing.Sets(0).Contains("PR_KVITOK") Then
+                        Dim status = If(listing.Aliases.ContainsKey("PR_KVITOK"), listing.Aliases("PR_KVITOK"), "PR_KVITOK")
+                        If TypeOf Cell(current, status) Is DBNull Then current(status) = 0
+                    End If
                     AddRow(tableName, t, current)
                     If name = "UK_INSERT" AndAlso passed.ContainsKey("D_OFORM_PEREVOD") Then CurrentRegistration(current, passed)
                     ' An earlier record (UK_PEREVOD_INSERT) goes before the UK's current one, which stays its last.
@@ -387,6 +402,14 @@ Public Class SqlStore
                     Next
                     If rows.Count > 0 Then Save()
                     current = rows.FirstOrDefault()
+                    ' A receipt or notice (*_UPDATE_KVIT) that fits no message or archive kept changes nothing and answers RC 15
+                    ' («… не найдено в Журнале регистрации …»).
+                    If current Is Nothing AndAlso name.EndsWith("_UPDATE_KVIT") Then
+                        Dim missing = StatusAnswer(15)
+                        missing.Status = 15
+                        missing.Outputs("RC") = 15
+                        Return missing
+                    End If
                     ' A row named by a key the caller gives, not a number handed out here (a calendar day), is made when missing.
                     If current Is Nothing AndAlso verb = "UPDATE" AndAlso key IsNot Nothing AndAlso Not key.EndsWith("ID", StringComparison.OrdinalIgnoreCase) AndAlso
                        passed.ContainsKey(key) AndAlso Not TypeOf passed(key) Is DBNull Then
@@ -413,7 +436,7 @@ Public Class SqlStore
             End If
             If (name = "U4512_LIST_ECVT" OrElse name = "U4512_LIST_ECKR") AndAlso res.Sets.Count > 0 Then CopyExtensions(res.Sets(0))
             If name.EndsWith("_DETAILS_SELECT_WITH_KVIT_FNS") AndAlso res.Sets.Count > 0 Then MessagesWithArchive(name, res.Sets(0), passed)
-            If selected IsNot Nothing Then ArchiveJournal(name, res.Sets(0))
+            If selected IsNot Nothing Then ArchiveJournal(name, res.Sets(0), passed)
 
             ' Every other result set, and every set of the other verbs, is one row of the status answer.
             Dim firstExtra = If(verb = "SELECT" OrElse verb = "SEL", 1, 0)
@@ -475,7 +498,7 @@ Public Class SqlStore
 
     ''' <summary>A column the selecting procedures compute, not stored: the days left to D_END (KOL_DAY, 0 without
     ''' one), the user's mark PR_SELECT (1 for a UK marked for a report in TUNER_REPORTS) or MARK, SELECT_FLAG (False, none ticked), the sum of a PD or payment distributed (SUMK_RASP, onto
-    ''' refunds SUMK_RASP_VOZV, both SUMK_RASP_ALL) and left (SUMK_OSTATOK), whether a contract is free for a new UK (PR_READY_SELECT) and its last addendum (PR_LAST), a foreign account's last FNS query (ES_D_CREATE, FNS_REPLY_TYPE), a notice journal's row its maker, actions and payment, an FNS receipt's its changer's name (UID_FNS_NAME); any other as Joined answers it.</summary>
+    ''' refunds SUMK_RASP_VOZV, both SUMK_RASP_ALL) and left (SUMK_OSTATOK), whether a contract is free for a new UK (PR_READY_SELECT) and its last addendum (PR_LAST), a foreign account's last FNS query (ES_D_CREATE, FNS_REPLY_TYPE), a row's maker's name (UID_NAME), a notice journal's row its actions and payment, an FNS receipt's its changer's name (UID_FNS_NAME); any other as Joined answers it.</summary>
     Private Function Computed(column As String, r As Dictionary(Of String, Object)) As Object
         Select Case column.ToUpperInvariant()
             Case "SUMK_RASP", "SUMK_RASP_PD"
@@ -504,11 +527,11 @@ Public Class SqlStore
             Case "MARK", "SELECT_FLAG"
                 Return False
             Case "UID_NAME", "TYPE_DOING", "NPP", "D_REFER", "N_REFER"
-                ' A row of the journals of letters and notices made (UVED_*_LOG, by UVED_ID): the maker's name (UID in USERS),
-                ' the actions done as the generator's boxes name them (PRINT_FLAG, FILE_FLAG), the payment's number, date and
-                ' reference (OPL_ID in OPLATA).
+                ' A row that keeps who made it (UID): the user's name (in USERS). A row of the journals of letters and notices
+                ' made (UVED_*_LOG, by UVED_ID): the actions done as the generator's boxes name them (PRINT_FLAG, FILE_FLAG), the
+                ' payment's number, date and reference (OPL_ID in OPLATA).
+                If column.ToUpperInvariant() = "UID_NAME" Then Return Lookup("USERS", "UID", Cell(r, "UID"), "NAME")
                 If r.ContainsKey("UVED_ID") Then
-                    If column.ToUpperInvariant() = "UID_NAME" Then Return Lookup("USERS", "UID", Cell(r, "UID"), "NAME")
                     If column.ToUpperInvariant() <> "TYPE_DOING" Then Return Lookup("OPLATA", "OPL_ID", Cell(r, "OPL_ID"), column)
                     Dim done = {If(Normal(Cell(r, "PRINT_FLAG")) = "1", "Печать на принтер", ""), If(Normal(Cell(r, "FILE_FLAG")) = "1", "Запись в файл", "")}.Where(Function(x) x <> "")
                     Return If(done.Any(), CObj(String.Join(", ", done)), DBNull.Value)
@@ -2490,6 +2513,12 @@ Public Class SqlStore
             Dim done = take("TYPE")
             If done = "1" OrElse done = "2" Then rules.Add(Function(r) Normal(Cell(r, If(done = "1", "PRINT_FLAG", "FILE_FLAG"))) = "1")
         End If
+        ' An archive journal's status filter (@PR_KVITOK, the 4498-У journal's @KVIT_REZ_ARH) keeps the rows the journal names
+        ' alike (StatusNames: no status and 0 are both «Отправлен»).
+        For Each entry In StatusNames.Where(Function(x) Not x.Key.Contains(" ") AndAlso procs.ContainsKey(name) AndAlso procs(name).Sets.Count > 0 AndAlso procs(name).Sets(0).Contains(x.Key))
+            Dim spec = entry.Value.Split("|"c), asked = take(spec(0))
+            If asked IsNot Nothing Then rules.Add(Function(r) If(StatusName(spec, Cell(r, spec(0))), Normal(Cell(r, spec(0)))) = If(StatusName(spec, asked), asked))
+        Next
         ' VIDOP_SELECT @TYPE (Read_VIDOP_DS_2): 1 the operation codes used in payments under contracts, 2 under credit agreements,
         ' leaving out those whose flag the codes' tuner (FrmTunerVIDOP: KODOP_FOR_KONTRAKT, KODOP_FOR_KREDIT) removed; 0 all.
         If name = "VIDOP_SELECT" Then
@@ -3026,18 +3055,25 @@ Public Class SqlStore
         {"P788_ES_ARJ_DETAILS_ STATUS_CHECK_DESCR", "STATUS_CHECK|=Отправлено (ожидает квитанции о принятии/непринятии)|1=Получена квитанция о непринятии|0=Получена квитанция о принятии"},
         {"_WITH_KVIT_FNS STATUS_CHECK_DESCR", "STATUS_CHECK|0=Квитанция получена из ФНС России"}}
 
+    ''' <summary>The name a status code has in a StatusNames list (its parts after the code column), Nothing when unnamed.</summary>
+    Private Shared Function StatusName(spec As String(), v As Object) As String
+        Dim code = If(TypeOf v Is DBNull, "", Normal(v))
+        Dim named = spec.Skip(1).FirstOrDefault(Function(x) x.Split("="c)(0) = code OrElse (x.StartsWith("*=") AndAlso code <> ""))
+        Return If(named Is Nothing, Nothing, named.Substring(named.IndexOf("="c) + 1))
+    End Function
+
     ''' <summary>The exchange journals (4512-У, 788-П, 4498-У) and their details: a status column answered by its name
     ''' (StatusNames); an archive journal (U4512_*_SELECT, P788_*_ARJ_SELECT) counts each archive's messages (its rows of the
     ''' _DETAILS table by FILE_ID): all (COUNT_PS, COUNT_EC, COUNT_ES), sent (_SEND: STATUS_CHECK NULL), accepted (_ACSEPT: 0)
     ''' and refused (_ERROR: 1), and tells whether one was refused (STATUS_CHECK_DESCR «Есть», else «Нет»).</summary>
-    Private Sub ArchiveJournal(name As String, rs As ResultSet)
+    Private Sub ArchiveJournal(name As String, rs As ResultSet, passed As Dictionary(Of String, Object))
         Dim status = Function(v As Object) If(TypeOf v Is DBNull, "", Normal(v))
         For Each entry In StatusNames.Where(Function(x) x.Key.Split(" "c).Length = 1 OrElse name.Contains(x.Key.Split(" "c)(0)))
             Dim spec = entry.Value.Split("|"c), column = rs.Columns.IndexOf(entry.Key.Split(" "c).Last()), code = rs.Columns.IndexOf(spec(0))
             If column < 0 OrElse code < 0 Then Continue For
             For Each row In rs.Rows
-                Dim named = spec.Skip(1).FirstOrDefault(Function(x) x.Split("="c)(0) = status(row(code)) OrElse (x.StartsWith("*=") AndAlso status(row(code)) <> ""))
-                If named IsNot Nothing Then row(column) = named.Substring(named.IndexOf("="c) + 1)
+                Dim named = StatusName(spec, row(code))
+                If named IsNot Nothing Then row(column) = named
             Next
         Next
         Dim details As Table = Nothing, file = rs.Columns.IndexOf("FILE_ID")
@@ -3050,6 +3086,12 @@ Public Class SqlStore
                 row(rs.Columns.IndexOf(c)) = own.Where(Function(d) wanted = "*" OrElse status(Cell(d, "STATUS_CHECK")) = wanted).Count()
             Next
             If rs.Columns.Contains("STATUS_CHECK_DESCR") Then row(rs.Columns.IndexOf("STATUS_CHECK_DESCR")) = If(own.Any(Function(d) status(Cell(d, "STATUS_CHECK")) = "1"), "Есть", "Нет")
+        Next
+        ' «Только … квитанция(и) о непринятии» (@STATUS_MINUS_CHECK 1) keeps the archives with a message refused, «Только …
+        ' Отправлено ожидает квитанции» (@STATUS_NULL 1) those with a message still waiting (COUNT_*_ERROR, COUNT_*_SEND).
+        For Each flag In {"STATUS_MINUS_CHECK:_ERROR", "STATUS_NULL:_SEND"}.Where(Function(x) passed.ContainsKey(x.Split(":"c)(0)) AndAlso Normal(passed(x.Split(":"c)(0))) = "1")
+            Dim count = rs.Columns.FindIndex(Function(c) c.StartsWith("COUNT_") AndAlso c.EndsWith(flag.Split(":"c)(1)))
+            If count >= 0 Then rs.Rows.RemoveAll(Function(row) Amount(row(count)) = 0)
         Next
     End Sub
 

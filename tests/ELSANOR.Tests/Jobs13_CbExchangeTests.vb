@@ -78,8 +78,9 @@ Public Class Jobs13_CbExchangeTests
     End Sub
 
     ' 13.3 4512-У → ЭСВТ → Журнал регистрации архивных файлов: the registered archive is listed; marked «Принят» with
-    ' the CB's notice file, which is stored with it, and shown with its status by name and its message counted. (13.7,
-    ' 13.11, 13.15 and the 788-П journals 13.31, 13.35 take the same path.)
+    ' the CB's notice file, which is stored with it, and shown with its status by name and its message counted; «Принят»
+    ' with «Только … квитанция(и) о непринятии» leaves it out (its message is not refused). (13.7, 13.11, 13.15 and the
+    ' 788-П journals 13.31, 13.35 take the same path.)
     <Fact>
     Public Sub EsvtJournal_StoresTheArchivesStatusAndNotice()
         ReadBCCASSET()
@@ -90,7 +91,7 @@ Public Class Jobs13_CbExchangeTests
                "@D_ES", Common.gBaseDate.Date, "@SIZE_ES", 100, "@ND", "1")
         Dim notice = Path.Combine(NewFolder(), "UV_" & arj & ".xml")
         File.WriteAllText(notice, "<?xml version=""1.0""?><Уведомление/>")
-        Dim listed As New List(Of String), shown As String = Nothing
+        Dim listed As New List(Of String), shown As String = Nothing, refused As Boolean = True
         Dim main = MainWindow()
         Using answers = New ModalAnswers().Answer(Of Frm4512U_ESVT_JOURNAL)(
             Sub(f)
@@ -102,6 +103,10 @@ Public Class Jobs13_CbExchangeTests
                 f.btnSave.PerformClick()
                 Dim row = Field(Of DataSet)(f, "DS").Tables(0).Rows.Cast(Of DataRow).Single(Function(r) CInt(r("FILE_ID")) = id)
                 shown = String.Join("|", {"PR_KVITOK_NAME", "COUNT_PS", "COUNT_ES_SEND", "COUNT_ES_ERROR", "STATUS_CHECK_DESCR"}.Select(Function(c) row(c).ToString()))
+                f.cmbPR_KVITOK_USL.SelectedIndex = 2
+                f.chkSTATUS_MINUS_CHECK.Checked = True
+                f.btnSelect.PerformClick()
+                refused = Field(Of DataSet)(f, "DS").Tables(0).Rows.Cast(Of DataRow).Any(Function(r) CInt(r("FILE_ID")) = id)
             End Sub)
             Try
                 Run(main, "mnuESVT_Journal_Click")
@@ -112,6 +117,7 @@ Public Class Jobs13_CbExchangeTests
         End Using
         Assert.Contains(arj, listed)
         Assert.Equal("Принят|1|1|0|Нет", shown)
+        Assert.False(refused)
         Dim saved = Rows(db.ConnectionString(), "U4512_ESVT_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CInt(r("FILE_ID")) = id)
         Assert.Equal("1", CStr(saved("PR_KVITOK")))
         Assert.Equal(Path.GetFileName(notice), CStr(saved("REPLY_FILENAME")))
@@ -482,9 +488,11 @@ Public Class Jobs13_CbExchangeTests
 
     ' 13.4 (receipts) 4512-У → ЭСВТ → Приём квитанций о принятии (непринятии) ЭСВТ: two messages of one UK in one archive
     ' (made at 09:00 and 10:00); the CB's receipt that the second was not accepted, then one that the first was, each
-    ' marks its own message with the receipt stored. (13.8, 13.12, 13.16, 13.32, 13.36 likewise.) The FNS receipt on the
-    ' first (N…, «ЭСВТ получено») is kept apart: the journal of FNS receipts shows it and its status, and deletes it there
-    ' (showing the date and user of that change), while the Bank of Russia's stays on the message.
+    ' marks its own message with the receipt stored; one for a time no message was made at is not found in the journal.
+    ' (13.8, 13.12, 13.16, 13.32, 13.36 likewise.) The FNS receipt on the first (N…, «ЭСВТ получено») is kept apart: the
+    ' journal of FNS receipts shows it and its status, and deletes it there (showing the date and user of that change, its
+    ' operator gone), while the Bank of Russia's stays on the message. The archive journal's «Только … Отправлено ожидает
+    ' квитанции» then leaves the archive out.
     <Fact>
     Public Sub EsvtReceipt_MarksTheMessageNotAccepted()
         ReadBCCASSET()
@@ -505,7 +513,7 @@ Public Class Jobs13_CbExchangeTests
         write(receipt, "ЭСВТ не принято", "10:00:00", "11/12/2026 15:30:00", "ЦБ")
         write(fns, "ЭСВТ получено", "09:00:00", "12/12/2026 10:00:00", "ФНС")
         Dim line = Function(r As DataRow, status As String) String.Format("{0}|{1:dd.MM.yyyy HH:mm}|{2}", r("REPLY_FILENAME"), r("D_REPLY"), r(status))
-        Dim fnsShown As String = Nothing, fnsLeft As String = Nothing, fnsListed As IEnumerable(Of String) = Nothing
+        Dim fnsShown As String = Nothing, fnsLeft As String = Nothing, fnsListed As IEnumerable(Of String) = Nothing, waiting As Boolean = True
         Dim main = MainWindow()
         Dim kept = Common.gPathToESC4512U_KVIT
         Common.gPathToESC4512U_KVIT = folder
@@ -514,7 +522,10 @@ Public Class Jobs13_CbExchangeTests
                 Run(main, "mnuESVT_Kvit_Click")
                 write(receipt, "ЭСВТ принято", "09:00:00", "11/12/2026 16:00:00", "ЦБ")
                 Run(main, "mnuESVT_Kvit_Click")
+                write(receipt, "ЭСВТ принято", "11:00:00", "11/12/2026 17:00:00", "ЦБ")
+                Run(main, "mnuESVT_Kvit_Click")
                 Assert.Equal(2, answers.Texts.Where(Function(t) t.Contains("Приём квитанций осуществлён успешно.")).Count())
+                Assert.Contains(answers.Texts, Function(t) t.Contains("ЭСВТ, ожидающее квитанции о принятии/непринятии - не найдено в Журнале регистрации"))
             End Using
             fnsListed = Rows(db.ConnectionString(), "U4512_ESVT_DETAILS_SELECT_WITH_KVIT_FNS").Rows.Cast(Of DataRow).Where(Function(r) r("N_PC").ToString() = nPs).
                 OrderBy(Function(r) CDate(r("D_ES"))).Select(Function(r) line(r, "STATUS_CHECK_DESCR")).ToList()
@@ -525,11 +536,19 @@ Public Class Jobs13_CbExchangeTests
                     fnsShown = f.LblImageInDB.Text
                     f.btnDelReplyInDB.PerformClick()
                     Dim left = Field(Of DataSet)(f, "DS").Tables(0).Rows.Cast(Of DataRow).Single(first)
-                    fnsLeft = String.Format("{0}|{1:dd.MM.yyyy}|{2}", left("REPLY_FILENAME"), left("DKOR_FNS"), left("UID_FNS_NAME"))
+                    fnsLeft = String.Format("{0}|{1:dd.MM.yyyy}|{2}|{3}", left("REPLY_FILENAME"), left("DKOR_FNS"), left("UID_FNS_NAME"), left("OPER"))
                 End Sub)
                 answers.Yes = True
                 Run(main, "mnuESVT_Journal_Kvit_Click")
                 Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("Ошибка"))
+            End Using
+            Using answers = New ModalAnswers().Answer(Of Frm4512U_ESVT_JOURNAL)(
+                Sub(f)
+                    f.chkSTATUS_NULL.Checked = True
+                    f.btnSelect.PerformClick()
+                    waiting = Field(Of DataSet)(f, "DS").Tables(0).Rows.Cast(Of DataRow).Any(Function(r) CInt(r("FILE_ID")) = archive)
+                End Sub)
+                Run(main, "mnuESVT_Journal_Click")
             End Using
         Finally
             CloseMainWindow()
@@ -540,7 +559,8 @@ Public Class Jobs13_CbExchangeTests
         Assert.Equal({name & "|11.12.2026 16:00|0", name & "|11.12.2026 15:30|1"}, messages.OrderBy(Function(r) CDate(r("D_ES"))).Select(Function(r) line(r, "STATUS_CHECK")))
         Assert.Equal({Path.GetFileName(fns) & "|12.12.2026 10:00|Квитанция получена из ФНС России", "||"}, fnsListed)
         Assert.Equal("В базе данных есть файл с квитанцией из ФНС: " & Path.GetFileName(fns), fnsShown)
-        Assert.Equal("|" & Format(Date.Today, "dd.MM.yyyy") & "|Пользователь", fnsLeft)
+        Assert.Equal("|" & Format(Date.Today, "dd.MM.yyyy") & "|Пользователь|", fnsLeft)
+        Assert.False(waiting)
     End Sub
 
 End Class

@@ -10,19 +10,20 @@ Public Class Jobs13_ExchangeTests
         Me.db = db
     End Sub
 
-    ' 13.20 Журнал регистрации ВБК, переданных в ЦБ РФ: the sent VBK of this month are listed, and an entry is deleted.
+    ' 13.20 Журнал регистрации ВБК, переданных в ЦБ РФ: the sent VBK of this month are listed with the user who sent them
+    ' (13.18's journal likewise), and an entry is deleted.
     <Fact>
     Public Sub VbkSentLog_ListsAndDeletes()
         ReadBCCASSET()
         Dim nPs = "LOG" & Guid.NewGuid().ToString("N").Substring(0, 8)
         Dim id = Insert(db.ConnectionString(), "SEND_LOG_VBK_4212U_INSERT", "@ID", "@REPORT_TYPE", 2, "@VBK_TYPE", 0,
-                        "@YEAR", Common.gBaseDate.Year, "@MONTH", Common.gBaseDate.Month, "@DEKADE", 1, "@N_PS", nPs)
+                        "@YEAR", Common.gBaseDate.Year, "@MONTH", Common.gBaseDate.Month, "@DEKADE", 1, "@N_PS", nPs, "@UID", BCCAS.Current.User.UID)
         Dim listed As New List(Of String)
         Dim main = MainWindow()
         Using answers = New ModalAnswers().Answer(Of FrmSendCB_LOG)(
             Sub(f)
                 For Each r As DataGridViewRow In f.gridLOG.Rows
-                    listed.Add(CStr(r.Cells("N_PS").FormattedValue))
+                    listed.Add(CStr(r.Cells("N_PS").FormattedValue) & "|" & CStr(r.Cells("UID_NAME").FormattedValue))
                 Next
                 f.gridLOG.CurrentCell = f.gridLOG.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("N_PS").FormattedValue) = nPs).Cells("N_PS")
                 Run(f, "mnuDeleteFromLog_Click")
@@ -35,7 +36,7 @@ Public Class Jobs13_ExchangeTests
             End Try
             Assert.Contains(answers.Texts, Function(t) t.Contains("Информация из журнала регистрации переданных ВБК удалена."))
         End Using
-        Assert.Contains(nPs, listed)
+        Assert.Contains(nPs & "|Пользователь", listed)
         Assert.DoesNotContain(Rows(db.ConnectionString(), "SEND_LOG_VBK_4212U_SELECT").Rows.Cast(Of DataRow), Function(r) CInt(r("ID")) = id)
     End Sub
 

@@ -19,7 +19,8 @@ Public Class Jobs_S8_ArchivesTests
     ' 13.30 788-П → Формирование архивных файлов с запросами информации о ДТ, twice (two signed queries, one after the
     ' other); 13.31 Журнал регистрации архивных файлов → «Детализация архивного файла» of the second archive shows that
     ' archive in its header (its number of the day and name), not the first; the journal names its status and counts its
-    ' queries (both signed ones are in it). (13.35, the messages' journal, likewise.)
+    ' queries (both signed ones are in it). The first saved «Не принят», the second, which has no notice, keeps «Отправлен»
+    ' when its send date is saved. (13.35, the messages' journal, likewise.)
     <Fact>
     Public Sub DtQueryJournal_DetailsShowTheChosenArchive()
         ReadBCCASSET()
@@ -49,9 +50,15 @@ Public Class Jobs_S8_ArchivesTests
             Using answers = New ModalAnswers().
                 Answer(Of Frm788P_ZAPROS_JOURNAL)(
                     Sub(f)
-                        Dim rows = CType(f.GetType().GetField("DS", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), DataSet).Tables(0).Rows.Cast(Of DataRow).ToList()
-                        f.GridDoc.CurrentRowIndex = rows.FindIndex(Function(r) CStr(r("ARJ_FILENAME")) = made(1))
-                        named = CStr(rows(f.GridDoc.CurrentRowIndex)("PR_KVITOK_NAME")) & "|" & CStr(rows(f.GridDoc.CurrentRowIndex)("COUNT_ES"))
+                        Dim rows = Function() CType(f.GetType().GetField("DS", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), DataSet).Tables(0).Rows.Cast(Of DataRow).ToList()
+                        For Each a In made
+                            f.GridDoc.CurrentRowIndex = rows().FindIndex(Function(r) CStr(r("ARJ_FILENAME")) = a)
+                            If a = made(0) Then f.cmbPR_KVITOK.SelectedIndex = 2
+                            f.tbDATE_O.Text = Format(Date.Today, "dd.MM.yyyy")
+                            f.btnSave.PerformClick()
+                        Next
+                        f.GridDoc.CurrentRowIndex = rows().FindIndex(Function(r) CStr(r("ARJ_FILENAME")) = made(1))
+                        named = CStr(rows()(f.GridDoc.CurrentRowIndex)("PR_KVITOK_NAME")) & "|" & CStr(rows()(f.GridDoc.CurrentRowIndex)("COUNT_ES"))
                         f.btnEdit.PerformClick()
                     End Sub).
                 Answer(Of Frm788P_ZAPROS_JOURNAL_DETAILS)(Sub(f) header = f.tbNUM_F.Text & " " & f.tbFileName.Text)
@@ -68,6 +75,7 @@ Public Class Jobs_S8_ArchivesTests
         Dim second = Rows(db.ConnectionString(), "P788_QUERY_ARJ_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CStr(r("ARJ_FILENAME")) = made(1))
         Assert.Equal(CStr(second("NUM_F")) & " " & made(1), header)
         Assert.Equal("Отправлен|2", named)
+        Assert.Equal("0", second("PR_KVITOK").ToString())
     End Sub
 
 End Class
