@@ -2649,6 +2649,16 @@ Public Class SqlStore
             Case "NAME_PR_REZ"
                 ' The names the client card gives the codes (FrmRESIDENT.2.vb).
                 Return If(Normal(Cell(r, "PR_REZ")) = "R", "Резидент", If(Normal(Cell(r, "PR_REZ")) = "N", CObj("Нерезидент"), DBNull.Value))
+            Case "PRIZ_138_TEXT"
+                ' The instruction a document's card identifies it by (PRIZ_138), named as the cards' list names it
+                ' (VK.FillInstructionIdentification): 2 «181-И», 1 «138-И», 0 «117-И» (a PD's: «258-П»).
+                Dim form = Normal(Cell(r, "PRIZ_138"))
+                If {"0", "1", "2"}.Contains(form) Then Return {If(r.ContainsKey("PD_ID"), "258-П", "117-И"), "138-И", "181-И"}(CInt(form))
+            Case "N_PS_N_DOG_D_DOG"
+                ' A currency operation's UK number, else the number and date of the contract it names (N_DOG, D_DOG): «номер / дата».
+                If TdsType.ToText(Value(r, "N_PS")).Trim() <> "" Then Return Value(r, "N_PS")
+                Dim contract = String.Join(" / ", {TdsType.ToText(Cell(r, "N_DOG")).Trim(), If(TypeOf Cell(r, "D_DOG") Is DBNull, "", TdsType.ToDate(Cell(r, "D_DOG")).ToString("dd.MM.yyyy"))}.Where(Function(x) x <> ""))
+                Return If(contract = "", DBNull.Value, CObj(contract))
             Case "NAME_KSTR", "KSTR_NAME"
                 Return Lookup("OKSMT", "KOD", Cell(r, "KSTR"), "NAMES")
             Case "NAMES", "KODS_NAME"

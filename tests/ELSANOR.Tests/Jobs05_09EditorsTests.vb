@@ -653,6 +653,7 @@ Public Class Jobs05_09EditorsTests
             Assert.Equal(nPS, CType(svo.Table, DataGridView).Rows(0).Cells("SVO_N_PS").Value.ToString().Trim())
             Assert.Equal(nPS, CType(svo.GridVO, DataGridView).Rows(0).Cells("N_PS").Value.ToString().Trim())
             Dim frm = jobs.Open(Of FrmMDI_VO)(MDI.MDIForm.VO)
+            Assert.Equal(nPS, String.Format("{0}", CType(frm.Table, DataGridView).Rows(0).Cells("N_PS_N_DOG_D_DOG").Value).Trim()) ' «Номер УК или номер / дата контракта»
             Dim shown As String = Nothing, sum As Decimal
             Using answers = New ModalAnswers()
                 answers.Answer(Of FrmOplataD)(

@@ -22,6 +22,8 @@ Public Class Jobs08_CurrencyOperationsTests
 
             Assert.Equal({a, b}, Listed(frm.Table, "VO_ID"))
             Assert.Contains(MDI.CurrentID.VO_ID, {a, b})
+            ' Each with its card's instruction and, under no UK, the number and date of the contract it names.
+            Assert.All(CType(frm.Table, DataGridView).Rows.Cast(Of DataGridViewRow), Sub(r) Assert.Equal("181-И | К-7 / 10.01.2024", String.Format("{0} | {1}", r.Cells("PRIZ_138_TEXT").Value, r.Cells("N_PS_N_DOG_D_DOG").Value)))
         End Using
     End Sub
 
@@ -34,6 +36,7 @@ Public Class Jobs08_CurrencyOperationsTests
 
             Assert.Equal({CInt(jobs.Rows("SPR_VAL_OPR_SELECT_BY_ID", "@VO_ID", a).Rows(0)("SPR_ID"))}, Listed(frm.Table, "SPR_ID"))
             Assert.Equal({a}, Listed(frm.GridVO, "VO_ID"))
+            Assert.Equal("181-И", String.Format("{0}", CType(frm.Table, DataGridView).Rows(0).Cells("PRIZ_138_TEXT").Value)) ' «Нормативный правовой акт Банка России»
 
             ' A second operation entered in the current certificate («Добавить операцию»): still one row for the certificate.
             Using answers = New ModalAnswers() With {.Yes = True}

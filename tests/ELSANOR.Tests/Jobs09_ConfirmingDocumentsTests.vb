@@ -26,6 +26,7 @@ Public Class Jobs09_ConfirmingDocumentsTests
             ' Each with its UK's number (N_PS by PS_ID).
             Dim nPS = CStr(jobs.Rows("UK_SELECT", "@PS_ID", ps).Rows(0)("N_PS")).Trim()
             Assert.All(CType(frm.Table, DataGridView).Rows.Cast(Of DataGridViewRow), Sub(r) Assert.Equal(nPS, r.Cells("N_PS").Value.ToString().Trim()))
+            Assert.All(CType(frm.Table, DataGridView).Rows.Cast(Of DataGridViewRow), Sub(r) Assert.Equal("181-И", String.Format("{0}", r.Cells("PRIZ_138_TEXT").Value))) ' the card's instruction
         End Using
     End Sub
 
@@ -40,6 +41,7 @@ Public Class Jobs09_ConfirmingDocumentsTests
             Dim spd = CInt(jobs.Rows("SPR_CONFIRM_SELECT_BY_ID", "@PD_ID", a).Rows(0)("SPR_ID"))
             Assert.Equal({spd}, Listed(frm.GridSPD, "SPR_ID"))
             Assert.Equal(CStr(jobs.Rows("UK_SELECT", "@PS_ID", ps).Rows(0)("N_PS")).Trim(), CType(frm.GridSPD, DataGridView).Rows(0).Cells("N_PS").Value.ToString().Trim()) ' its UK's number
+            Assert.Equal("181-И", String.Format("{0}", CType(frm.GridSPD, DataGridView).Rows(0).Cells("PRIZ_138_TEXT").Value)) ' its card's instruction
             Assert.Equal({a}, Listed(frm.GridPD, "PD_ID"))
             ' The list's filters, one after the other: 181-И, then all again.
             For Each item In {frm.menuFilter181, frm.menuFilterAll}

@@ -19,11 +19,14 @@ Public Class Jobs16_ServiceMoreTests
     <Fact>
     Public Sub MassDeregistration_ClosesTheChosenUkAndWritesAProtocol()
         Dim client = NewClient("Снятие")
-        Dim chosen = Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", client.Item1, "@NAMER", client.Item2, "@N_PS", "16030001/1481/0000/2/1", "@D_PS", New Date(2026, 2, 1), "@PRIZ_138", "2")
+        Dim contract = Insert(db.ConnectionString(), "DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", client.Item1, "@DOG_NPP", 1, "@VID_KONTR", "1", "@N_KONTR", "К-1603", "@D_KONTR", New Date(2026, 1, 10))
+        Dim chosen = Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", client.Item1, "@NAMER", client.Item2, "@N_PS", "16030001/1481/0000/2/1", "@D_PS", New Date(2026, 2, 1), "@PRIZ_138", "2",
+                            "@DOG_ID", contract, "@DOG_NPP", 1)
         Dim kept = Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", client.Item1, "@NAMER", client.Item2, "@N_PS", "16030002/1481/0000/2/1", "@D_PS", New Date(2026, 2, 1), "@PRIZ_138", "2")
         Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "close_" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(folder)
         Dim protocols = gPathProtokol
+        Dim listed As String = Nothing
         Dim main = MainWindow()
         Try
             gPathProtokol = folder
@@ -32,7 +35,9 @@ Public Class Jobs16_ServiceMoreTests
                     Sub(f)
                         f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(client.Item2)
                         Run(f, "btnSelect_Click")
-                        f.gridPS.ChooseRow(f.gridPS.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PS_ID").Value) = chosen).Index, True)
+                        Dim row = f.gridPS.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PS_ID").Value) = chosen)
+                        listed = String.Format("{0} {1} {2:dd.MM.yyyy}", row.Cells("N_PS").Value, row.Cells("N_KONTR").Value, row.Cells("D_KONTR").Value)
+                        f.gridPS.ChooseRow(row.Index, True)
                         f.cmbO_CLOSE.Text = "6.1.1"
                         f.tbD_CLOSE.Text = Format(gBaseDate, "dd.MM.yyyy")
                         f.chkXML_VBK.Checked = False
@@ -44,6 +49,7 @@ Public Class Jobs16_ServiceMoreTests
                 Run(main, "mnuMassClose_Click")
                 Assert.True(answers.Texts.Any(Function(t) t.Contains("Снято с учета 1 из 1 УК.")), String.Join(" | ", answers.Texts))
             End Using
+            Assert.Equal("16030001/1481/0000/2/1 К-1603 10.01.2026", listed) ' the UK listed with its contract's number and date
             Dim uk = Function(id As Integer) Rows(db.ConnectionString(), "UK_SELECT", "@PS_ID", id).Rows(0)
             Assert.Equal(gBaseDate.Date, CDate(uk(chosen)("D_CLOSE")).Date)
             Assert.Equal("6.1.1", uk(chosen)("O_CLOSE"))

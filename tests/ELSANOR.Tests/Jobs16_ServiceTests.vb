@@ -108,21 +108,26 @@ Public Class Jobs16_ServiceTests
     Public Sub MassSetPrizFix_SetsTheFlagOnTheChosenUksPayments()
         Dim name = "ООО «Фикс " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
         Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@TYPE", "U")
-        Dim uk = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", "16050001/1481/0000/2/1", "@NAMER", name, "@PRIZ_138", "2")
+        Dim contract = Insert(db.ConnectionString(), "DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", client, "@DOG_NPP", 1, "@VID_KONTR", "1", "@N_KONTR", "К-1605", "@D_KONTR", New Date(2026, 1, 10))
+        Dim uk = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", "16050001/1481/0000/2/1", "@NAMER", name, "@PRIZ_138", "2", "@DOG_ID", contract, "@DOG_NPP", 1)
         Dim otherUk = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", "16050002/1481/0000/2/1", "@NAMER", name, "@PRIZ_138", "2")
         Dim paid = Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@PS_ID", uk)
         Dim kept = Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@PS_ID", otherUk)
+        Dim listed As String = Nothing
         Dim main = MainWindow()
         Try
             Using answers = New ModalAnswers() With {.Yes = True}
                 answers.Answer(Of FrmSetPRIZ_FIXAllPS)(
                     Sub(f)
                         f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(name)
-                        f.gridPS.ChooseRow(f.gridPS.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PS_ID").Value) = uk).Index, True)
+                        Dim row = f.gridPS.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PS_ID").Value) = uk)
+                        listed = String.Format("{0} {1} {2:dd.MM.yyyy}", row.Cells("N_PS").Value, row.Cells("N_KONTR").Value, row.Cells("D_KONTR").Value)
+                        f.gridPS.ChooseRow(row.Index, True)
                         Run(f, "btnSetPRIZ_FIX_Click")
                     End Sub)
                 Run(main, "mnuMassSetPrizFix_Click")
             End Using
+            Assert.Equal("16050001/1481/0000/2/1 К-1605 10.01.2026", listed) ' the UK listed with its contract's number and date
             Dim flag = Function(id As Integer) Rows(db.ConnectionString(), "OPLATA_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CInt(r("OPL_ID")) = id)("PRIZ_FIX").ToString()
             Assert.Equal("*", flag(paid))
             Assert.Equal("", flag(kept))
@@ -135,8 +140,10 @@ Public Class Jobs16_ServiceTests
     Public Sub MassFillPdInfo_SetsTheDateOnTheChosenPd()
         Dim name = "ООО «ПД " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
         Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@TYPE", "U")
-        Dim chosen = Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@PD_ID", "@RESIDENT_ID", client, "@N_GTD", "10000000/010124/0000001")
+        Dim uk = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", "16060001/1481/0000/2/1", "@NAMER", name, "@PRIZ_138", "2")
+        Dim chosen = Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@PD_ID", "@RESIDENT_ID", client, "@PS_ID", uk, "@N_GTD", "10000000/010124/0000001")
         Dim kept = Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@PD_ID", "@RESIDENT_ID", client, "@N_GTD", "10000000/010124/0000002")
+        Dim listed As String = Nothing
         Dim main = MainWindow()
         Try
             Using answers = New ModalAnswers() With {.Yes = True}
@@ -144,11 +151,14 @@ Public Class Jobs16_ServiceTests
                     Sub(f)
                         f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(name)
                         Run(f, "btnFiltr_Click")
-                        f.gridPD.ChooseRow(f.gridPD.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PD_ID").Value) = chosen).Index, True)
+                        Dim row = f.gridPD.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PD_ID").Value) = chosen)
+                        listed = String.Format("{0}", row.Cells("N_PS").Value)
+                        f.gridPD.ChooseRow(row.Index, True)
                         Run(f, "btnRun_Click")
                     End Sub)
                 Run(main, "mnuMassSetPDInfo_Click")
             End Using
+            Assert.Equal("16060001/1481/0000/2/1", listed) ' the PD listed with its UK's number
             Dim stat = Function(id As Integer) Rows(db.ConnectionString(), "SPR_CONFIRM_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CInt(r("PD_ID")) = id)("D_PRED_STAT")
             Assert.Equal(gBaseDate.Date, CDate(stat(chosen)).Date)
             Assert.True(IsDBNull(stat(kept)))
