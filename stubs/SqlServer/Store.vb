@@ -2520,7 +2520,7 @@ Public Class SqlStore
                 passed.Remove(k.Substring(0, k.Length - 4))
             Next
         End If
-        If name.StartsWith("OPLATA_SELECT") OrElse name.StartsWith("FIND_") OrElse CheckReports.Contains(name) Then
+        If name.StartsWith("OPLATA_SELECT") OrElse name.StartsWith("FIND_") OrElse CheckReports.Contains(name) OrElse name = "SPR_SELECT_BY_RESIDENT_ID" Then
             For Each k In passed.Keys.Where(Function(x) x.EndsWith("_BEG") OrElse x.EndsWith("_END") OrElse x.EndsWith("_LIST") OrElse x.EndsWith("_S") OrElse x.EndsWith("_PO")).ToList()
                 Dim bound = passed(k), column = k.Substring(0, k.LastIndexOf("_"c))
                 passed.Remove(k)
@@ -3429,16 +3429,25 @@ Public Class SqlStore
     ''' <summary>SPR_SELECT_BY_RESIDENT_ID (16.20, FrmStreamPrintSPR_138I): the client's certificates, one row per certificate
     ''' (its first PD's or operation's) for @SPR_TYPE 0 both kinds, 1 those of supporting documents (SPR_CONFIRM, «СПД», one
     ''' per UK and SPR_ID, with the UK's PS_ID and N_PS), 2 those of currency operations (SPR_VAL_OPR, «СВО», no UK number: the
-    ''' form prints them as such); @RESIDENT_ID and @PS_ID narrow both; none for @RESIDENT_ID 0 (no client chosen yet).</summary>
+    ''' form prints them as such); @RESIDENT_ID, @PS_ID, the date ranges and @SPR_KOR narrow both; none for @RESIDENT_ID 0 (no client chosen yet).</summary>
     Private Function CertificatesOf(args As List(Of SqlArg)) As CallResult
         Dim passed = args.Where(Function(a) {"RESIDENT_ID", "PS_ID"}.Contains(a.Name.ToUpperInvariant())).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
         Dim kind = args.Where(Function(a) a.Name.Equals("SPR_TYPE", StringComparison.OrdinalIgnoreCase)).Select(Function(a) Normal(a.Value)).DefaultIfEmpty("0").First()
+        ' The form's date boxes send ranges of the certificate's date D_PRED (@SPR_DATE_BEG/_END), its presentation to the bank
+        ' D_PRED_BANK (@SPR_D_PRED_*) and its acceptance D_ACCEPT (@SPR_D_ACCEPT_*): kept as the lists' X_BEG..X_END (none: open).
+        Dim ranges = args.Where(Function(a) a.Name.ToUpperInvariant().StartsWith("SPR_D")).ToDictionary(Function(a) a.Name.ToUpperInvariant().Replace("SPR_DATE", "D_PRED").Replace("SPR_D_PRED", "D_PRED_BANK").Replace("SPR_D_ACCEPT", "D_ACCEPT"), Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim inRange = Filtered("SPR_SELECT_BY_RESIDENT_ID", Function(x) True, ranges)
+        ' @SPR_KOR 1 the primary certificates (no line with a correction, KOR), 2 those with one.
+        Dim kor = args.Where(Function(a) a.Name.Equals("SPR_KOR", StringComparison.OrdinalIgnoreCase)).Select(Function(a) Normal(a.Value)).FirstOrDefault()
         Dim rs As New ResultSet()
         rs.Columns.AddRange(procs("SPR_SELECT_BY_RESIDENT_ID").Sets(0))
         For Each k In {"1:SPR_CONFIRM:СПД", "2:SPR_VAL_OPR:СВО"}
             Dim f = k.Split(":"c), t As Table = Nothing, seen As New HashSet(Of String)
             If (kind <> "0" AndAlso kind <> f(0)) OrElse Not tables.TryGetValue(f(1), t) OrElse (passed.ContainsKey("RESIDENT_ID") AndAlso Normal(passed("RESIDENT_ID")) = "0") Then Continue For
-            For Each r In t.Rows.Where(Function(x) Not TypeOf Cell(x, "SPR_ID") Is DBNull AndAlso Matches(x, passed, t) AndAlso seen.Add(If(f(0) = "1", Normal(Cell(x, "PS_ID")), "") & "/" & Normal(Cell(x, "SPR_ID"))))
+            Dim key = Function(x As Dictionary(Of String, Object)) If(f(0) = "1", Normal(Cell(x, "PS_ID")), "") & "/" & Normal(Cell(x, "SPR_ID"))
+            Dim corrected = New HashSet(Of String)(t.Rows.Where(Function(x) TdsType.ToText(Cell(x, "KOR")).Trim() <> "").Select(key))
+            For Each r In t.Rows.Where(Function(x) Not TypeOf Cell(x, "SPR_ID") Is DBNull AndAlso Matches(x, passed, t) AndAlso inRange(x) AndAlso
+                                           (kor <> "1" AndAlso kor <> "2" OrElse corrected.Contains(key(x)) = (kor = "2")) AndAlso seen.Add(key(x)))
                 rs.Rows.Add(rs.Columns.Select(Function(c) If(c = "SPR_TYPE", CObj(f(2)), If(c = "N_PS" AndAlso f(0) = "2", DBNull.Value, Value(r, c)))).ToArray())
             Next
         Next

@@ -123,7 +123,7 @@ Public Class Jobs16_MoreTests
         End Try
     End Sub
     ' 16.20 Stream printing of certificates to files: the client's certificates, listed by the kind chosen (SPD with
-    ' their UK, SVO, one under a UK and one under none, listed as SVO), are exported as PDFs named after the client's
+    ' their UK, SVO, one under a UK and one under none, listed as SVO) and narrowed by the dates and statuses chosen, are exported as PDFs named after the client's
     ' INN, the date presented, an SPD's UK number and their numbers into the chosen folder.
     <Fact>
     Public Sub StreamPrintCertificates_ExportsTheChosenCertificatesToFiles()
@@ -133,7 +133,8 @@ Public Class Jobs16_MoreTests
         Dim uk = NewUk(client, "26030020/1000/0000/1/1")
         For Each spr In {7, 8}
             Insert(db.ConnectionString(), "SPR_VAL_OPR_INSERT", "@VO_ID", "@RESIDENT_ID", client, "@SPR_ID", spr, "@PS_ID", If(spr = 8, CObj(uk), DBNull.Value), "@PRIZ_138", "2", "@N_UVED", "1",
-                   "@D_SPR", New Date(2026, 3, 5), "@D_PRED", New Date(2026, 3, 6), "@NPP", 1, "@DIRECTION", "1", "@KODOP", "10100", "@VALP", "840", "@SUMP", 10D)
+                   "@D_SPR", New Date(2026, 3, 5), "@D_PRED", New Date(2026, 3, 6), "@NPP", 1, "@DIRECTION", "1", "@KODOP", "10100", "@VALP", "840", "@SUMP", 10D,
+                   "@D_ACCEPT", If(spr = 7, CObj(New Date(2026, 3, 7)), DBNull.Value), "@KOR", If(spr = 8, CObj("*"), DBNull.Value))
         Next
         ' An SPD of the UK: its PD as the 181-И PD card saves it.
         Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@PD_ID", "@RESIDENT_ID", client, "@PS_ID", uk, "@SPR_ID", 9, "@NPP", 1, "@KODD", "01_3",
@@ -149,12 +150,21 @@ Public Class Jobs16_MoreTests
                         atOpening = f.gridSPR.Rows.Count ' no client chosen yet: no certificates
                         f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(name)
                         f.chkSPR_First.Checked = True
+                        Dim listed = Sub()
+                                         f.BtnFilter.PerformClick()
+                                         kinds.Add(String.Join(", ", f.gridSPR.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("SPR_TYPE").FormattedValue & " " & r.Cells("SPR_ID").FormattedValue)))
+                                     End Sub
                         ' «Справки о подтверждающих документах», «Справки о валютных операциях», then both, which are printed.
                         For Each kind In {1, 2, 0}
                             f.cmbSPR_TYPE.SelectedIndex = kind
-                            f.BtnFilter.PerformClick()
-                            kinds.Add(String.Join(", ", f.gridSPR.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("SPR_TYPE").FormattedValue & " " & r.Cells("SPR_ID").FormattedValue)))
+                            listed()
                         Next
+                        ' Both kinds narrowed: «Дата справки с 07.03.2026», «Дата принятия Банком с 07.03.2026», the primary ones, the corrections.
+                        f.tbD_SPR_BEG.Text = "07.03.2026" : listed()
+                        f.tbD_SPR_BEG.Text = "" : f.tbD_ACCEPT_BEG.Text = "07.03.2026" : listed()
+                        f.tbD_ACCEPT_BEG.Text = "" : f.chkSPR_Kor.Checked = False : listed()
+                        f.chkSPR_Kor.Checked = True : f.chkSPR_First.Checked = False : listed()
+                        f.chkSPR_First.Checked = True : f.BtnFilter.PerformClick()
                         f.gridSPR.ChooseAllRows(True)
                         f.ChkPrintToFile.Checked = True
                         f.tbPathToFile.Text = folder
@@ -166,7 +176,7 @@ Public Class Jobs16_MoreTests
                 Assert.Contains(answers.Texts, Function(t) t.Contains("Потоковая печать документов выполнена"))
             End Using
             Assert.Equal(0, atOpening)
-            Assert.Equal({"СПД 9", "СВО 7, СВО 8", "СПД 9, СВО 7, СВО 8"}, kinds.ToArray())
+            Assert.Equal({"СПД 9", "СВО 7, СВО 8", "СПД 9, СВО 7, СВО 8", "СПД 9", "СВО 7", "СПД 9, СВО 7", "СВО 8"}, kinds.ToArray())
             Assert.Equal({"SPD_7701000020_20260310_26030020_1000_0000_1_1_9.pdf", "SVO_7701000020_20260306_7.pdf", "SVO_7701000020_20260306_8.pdf"},
                          IO.Directory.GetFiles(folder).Select(Function(f) IO.Path.GetFileName(f)).OrderBy(Function(f) f, StringComparer.Ordinal).ToArray())
         Finally
