@@ -149,7 +149,8 @@ Public Class SqlStore
             If name = "VIOLATIONS_CHECK_RESIDENTS_TYPE" Then Return ClientsWithoutTypeOrResidence(args)
             If name = "F664_4_PERIOD_CALC_R1" Then Return PeriodSectionI(args, False)
             If name = "F664_4_CALC_R1" Then FixedReport(args) : PeriodSectionI(args, True)
-            If name.EndsWith("_FILL_PREVIOUS") AndAlso args.Any(Function(a) a.Name.Equals("MONTH", StringComparison.OrdinalIgnoreCase)) Then Return FilledFromPrevious(name.Substring(0, name.Length - "_FILL_PREVIOUS".Length), args)
+            If name.EndsWith("_FILL_PREVIOUS") Then Return FilledFromPrevious(name.Substring(0, name.Length - "_FILL_PREVIOUS".Length), args)
+            If name = "F664_PERIOD_TUNER_SELECT_PREV" Then Return EarlierPeriods(args)
             ' A VBK logged as sent to the Bank of Russia is stamped with the time it was logged, a statistical form received
             ' (STAT_INSERT) with the time it is stored (D_LOAD).
             ' A notice logged in a journal of letters and notices (UVED_*_LOG_INSERT) is stamped with the time it is made when its generator passes none.
@@ -3541,22 +3542,42 @@ Public Class SqlStore
 
     ''' <summary>A *_FILL_PREVIOUS of a month (F664_TUNER_FILL_PREVIOUS: «Заполнить информацией из предыдущего отчётного
     ''' периода» of FrmTuner664) copies the bank's rows of the month before @YEAR, @MONTH (January's: December of the year
-    ''' before) into that month, a row of the same key replaced; RC 30 (nothing found) when that month has none.</summary>
+    ''' before) into that month, a row of the same key replaced; RC 30 (nothing found) when that month has none. Of a period
+    ''' (F664_PERIOD_TUNER_FILL_PREVIOUS, Frm664_PeriodTuner): the rows of the period chosen, @D_BEG_PREV..@D_END_PREV, into
+    ''' @D_BEG..@D_END.</summary>
     Private Function FilledFromPrevious(tableName As String, args As List(Of SqlArg)) As CallResult
         Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
         Dim t As Table = Nothing
-        Dim before = New Date(CInt(Amount(passed("YEAR"))), CInt(Amount(passed("MONTH"))), 1).AddMonths(-1)
+        Dim monthly = passed.ContainsKey("MONTH"), period = If(monthly, {"YEAR", "MONTH"}, {"D_BEG", "D_END"})
+        Dim before = If(monthly, New Date(CInt(Amount(passed("YEAR"))), CInt(Amount(passed("MONTH"))), 1).AddMonths(-1), Nothing)
+        Dim earlier = If(monthly, {CObj(before.Year), CObj(before.Month)}, {passed("D_BEG_PREV"), passed("D_END_PREV")})
         Dim rows = If(tables.TryGetValue(tableName, t), t.Rows.Where(Function(r) Normal(Cell(r, "BANK_ID")) = Normal(passed("BANK_ID")) AndAlso
-                                                                            Normal(Cell(r, "YEAR")) = Normal(before.Year) AndAlso Normal(Cell(r, "MONTH")) = Normal(before.Month)).ToList(), Nothing)
+                                                                            Normal(Cell(r, period(0))) = Normal(earlier(0)) AndAlso Normal(Cell(r, period(1))) = Normal(earlier(1))).ToList(), Nothing)
         If rows Is Nothing OrElse rows.Count = 0 Then Return StatusAnswer(30)
         Dim parts = keys(tableName).Split("+"c)
         For Each r In rows
             Dim copy As New Dictionary(Of String, Object)(r, StringComparer.OrdinalIgnoreCase)
-            copy("YEAR") = passed("YEAR") : copy("MONTH") = passed("MONTH")
+            copy(period(0)) = passed(period(0)) : copy(period(1)) = passed(period(1))
             t.Rows.RemoveAll(Function(x) parts.All(Function(k) Normal(Cell(x, k)).Replace(ChrW(0), "") = Normal(Cell(copy, k)).Replace(ChrW(0), "")))
             AddRow(tableName, t, copy)
         Next
         Return StatusAnswer(0)
+    End Function
+
+    ''' <summary>F664_PERIOD_TUNER_SELECT_PREV (Frm664_RestSelect): the bank's periods with balances that begin before @D_BEG,
+    ''' each once (D_BEG, D_END).</summary>
+    Private Function EarlierPeriods(args As List(Of SqlArg)) As CallResult
+        Dim rs As New ResultSet(), t As Table = Nothing, bank = Normal(Arg(args, "BANK_ID", 0)), start = ToDate(Arg(args, "D_BEG", 1))
+        rs.Columns.AddRange({"D_BEG", "D_END"})
+        If tables.TryGetValue("F664_PERIOD_TUNER", t) Then
+            For Each p In t.Rows.Where(Function(r) Normal(Cell(r, "BANK_ID")) = bank AndAlso Not TypeOf Cell(r, "D_BEG") Is DBNull AndAlso ToDate(Cell(r, "D_BEG")) < start).
+                                 GroupBy(Function(r) Normal(Cell(r, "D_BEG")) & Normal(Cell(r, "D_END"))).Select(Function(g) g.First()).OrderBy(Function(r) ToDate(Cell(r, "D_BEG")))
+                rs.Rows.Add(New Object() {p("D_BEG"), Cell(p, "D_END")})
+            Next
+        End If
+        Dim res As New CallResult()
+        res.Sets.Add(rs)
+        Return res
     End Function
 
     ''' <summary>F664_4_CALC_R1 with a @DATE_FIX (the 0409664 report of a month formed with «Зафиксировать состояние

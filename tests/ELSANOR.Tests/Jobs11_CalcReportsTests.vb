@@ -463,6 +463,45 @@ Public Class Jobs11_CalcReportsTests
         Assert.Equal({"840 Доллар США 999", "978 Евро 50"}, filled)
     End Sub
 
+    ' 11.4 the balances of a period (Frm664_PeriodTuner, as the 0409664 forms open it for a period): a currency's balance
+    ' added and saved for January; «Заполнить информацией из предыдущего отчётного периода» in February lists January to
+    ' choose and copies its balance, and February saved leaves January's as it was.
+    <Fact>
+    Public Sub F664PeriodBalances_FillFromAnEarlierPeriod()
+        Dim offered As New List(Of String), filled As New List(Of String)
+        Using answers = New ModalAnswers() With {.Yes = True}
+            answers.Answer(Of Frm664_PeriodTuner)(
+                Sub(f)
+                    If f.lbPeriod.Text.Contains("01.01.2023") Then f.btnAdd.PerformClick() Else f.btnRecalcRest.PerformClick()
+                    filled.AddRange(f.gridInfo.Rows.Cast(Of DataGridViewRow)().Select(Function(r) String.Join(" ", r.Cells("KVAL").Value, r.Cells("NAMEV").Value, Convert.ToDecimal(r.Cells("REST_BEGIN").Value).ToString("0"))))
+                    f.btnSave.PerformClick()
+                End Sub).
+            Answer(Of Frm664_PeriodTunerD)(
+                Sub(f)
+                    f.cmbVALK.SelectedIndex = f.cmbVALK.FindStringExact("978")
+                    f.tbREST_BEG.Text = "1234"
+                    f.btnSave.PerformClick()
+                End Sub).
+            Answer(Of Frm664_RestSelect)(
+                Sub(f)
+                    offered.AddRange(f.gridPeriods.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells("D_BEG").FormattedValue.ToString()))
+                    Dim chosen = f.gridPeriods.Rows.Cast(Of DataGridViewRow)().Single(Function(r) r.Cells("D_BEG").FormattedValue.ToString() = "01.01.2023").Index
+                    f.gridPeriods.CurrentCell = f.gridPeriods.Rows(chosen).Cells(0)
+                    GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.gridPeriods, {New DataGridViewCellEventArgs(0, chosen)})
+                End Sub)
+            For Each period In {"01.01.2023 31.01.2023", "01.02.2023 28.02.2023"}
+                Using form As New Frm664_PeriodTuner(period.Split(" "c)(0), period.Split(" "c)(1))
+                    form.ShowDialog()
+                End Using
+            Next
+        End Using
+        Assert.Contains("01.01.2023", offered)
+        Assert.DoesNotContain("01.02.2023", offered)
+        Assert.Equal({"978 Евро 1234", "978 Евро 1234"}, filled)
+        Dim january = Rows(db.ConnectionString(), "F664_PERIOD_TUNER_SELECT", "@BANK_ID", BCCAS.Current.Bank.ID, "@D_BEG", #1/1/2023#, "@D_END", #1/31/2023#)
+        Assert.Equal({"978 1234"}, january.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("KVAL")) & " " & Convert.ToDecimal(r("REST_BEGIN")).ToString("0")))
+    End Sub
+
     ' 11.9 0409402 → report: the month's calculated lines are shown in the report of that period (an empty form is
     ' offered when the check finds the report not calculated).
     <Fact>

@@ -85,15 +85,16 @@ Namespace BCCAS.Data
             Select Case style
                 Case StyleFormat.Date, StyleFormat.D, StyleFormat.Data, StyleFormat.DATE_STYLE, StyleFormat.DateFormat, StyleFormat.DateFormat2,
                      StyleFormat.DateString, StyleFormat.ShortDate, StyleFormat.ShortDateY4, StyleFormat.StyleDate, StyleFormat.FormatDate,
-                     StyleFormat.GridDateStyle, StyleFormat.Date_DDMMYYYY, StyleFormat.DateFl1, StyleFormat.DayMonthYear, StyleFormat.DateTime_Format
-                    ' (DATETIME_FORMAT: the UK card's transfer dates, which the card reads back as dd.MM.yyyy, FrmUK_Contract.9.vb.)
+                     StyleFormat.GridDateStyle, StyleFormat.Date_DDMMYYYY, StyleFormat.DateFl1, StyleFormat.DayMonthYear, StyleFormat.DateTime_Format, StyleFormat.DateYearMonthDay
+                    ' (DATETIME_FORMAT: the UK card's transfer dates, which the card reads back as dd.MM.yyyy, FrmUK_Contract.9.vb;
+                    ' DateYearMonthDay, a date without its time: the periods of Frm664_RestSelect, read back so by Frm664_PeriodTuner.)
                     Return "dd.MM.yyyy"
                 Case StyleFormat.DateTime, StyleFormat.Date_Time, StyleFormat.Date_DateAndTime, StyleFormat.DateTime_DateAndTime,
                      StyleFormat.DateTimeStyle, StyleFormat.StandartDateTime, StyleFormat.DateDMYHms, StyleFormat.G
                     Return "dd.MM.yyyy HH:mm:ss"
                 Case StyleFormat.DateTime_DDMMYYYY_HHMM, StyleFormat.DateTimeFix4
                     Return "dd.MM.yyyy HH:mm"
-                Case StyleFormat.DateYearMonthDay, StyleFormat.DateYYYYMMDD
+                Case StyleFormat.DateYYYYMMDD
                     Return "yyyy.MM.dd"
                 Case StyleFormat.Money, StyleFormat.MoneyString, StyleFormat.Currency, StyleFormat.Decimal, StyleFormat.Float, StyleFormat.BigNumber,
                      StyleFormat.Number2, StyleFormat.Num2, StyleFormat.NumericFormat2Delimetr, StyleFormat.FormatNumber
