@@ -21,7 +21,7 @@ Public Class SqlStore
         Public Table As String
         Public Key As String
         Public Sets As New List(Of List(Of String))
-        ''' <summary>Result columns given as NAME=COLUMN: the column of the table the name answers.</summary>
+        ''' <summary>Result columns given as NAME=COLUMN: the column of the table the name answers (NAME='text': that text).</summary>
         Public Aliases As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
         ''' <summary>A later set written TABLE/COLUMN:first,...: the rows of TABLE whose COLUMN is that of a selected row.</summary>
         Public Links As New Dictionary(Of Integer, String())
@@ -314,6 +314,12 @@ Public Class SqlStore
                     rs.Columns.AddRange(cols)
                     For Each r In rows
                         rs.Rows.Add(cols.Select(Function(c) If(mark IsNot Nothing AndAlso c = "MARK", mark, If(Not TypeOf Cell(r, c) Is DBNull, Cell(r, c), If(info.Aliases.ContainsKey(c), Cell(r, info.Aliases(c)), Computed(c, r))))).ToArray())
+                    Next
+                    ' A result column given as NAME='text' answers that text on every row (the norm a 173-FZ warning names).
+                    For Each c In cols.Where(Function(x) info.Aliases.ContainsKey(x) AndAlso info.Aliases(x).StartsWith("'"))
+                        For Each row In rs.Rows
+                            row(cols.IndexOf(c)) = info.Aliases(c).Trim("'"c)
+                        Next
                     Next
                     res.Sets.Add(rs)
                     current = rows.FirstOrDefault()

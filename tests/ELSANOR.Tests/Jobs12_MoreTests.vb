@@ -104,8 +104,9 @@ Public Class Jobs12_MoreTests
 
     ' 12.2 Предупреждение нарушений → 173-ФЗ ст. 19 ч. 1: «Найти» lists the chosen client's UK and «Печать» hands the
     ' warning report of item 1 with those rows to the viewer. With all four norms ticked, items 2 (a contract's UK) and
-    ' 3 (a credit agreement's UK: principal and interest) list their UK too, with no blank lines; their reports likewise.
-    ' A group of the client chosen instead («< все >» clients) lists the same UK, not those of a client outside it.
+    ' 3 (a credit agreement's UK: principal and interest) list their UK too, with no blank lines; their reports likewise;
+    ' «Excel» writes each norm's UK into its own workbook. A group of the client chosen instead («< все >» clients) lists
+    ' the same UK, not those of a client outside it.
     <Fact>
     Public Sub Warning173_ShowsTheClientsUkInTheReport()
         Dim name = "ООО «Ожидание " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
@@ -120,6 +121,10 @@ Public Class Jobs12_MoreTests
         Rows(db.ConnectionString(), "RESIDENTS_GROUPS_INSERT", "@GROUP_ID", groupId, "@RESIDENT_ID", ids(0))
         Dim first As Object = Nothing, last As Object = Nothing
         Dim firstRows As List(Of String) = Nothing, lastRows As List(Of String) = Nothing, listed As List(Of String) = Nothing, byGroup As List(Of String) = Nothing
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), BCCAS.Application.ApplicationInfo.Code)
+        IO.Directory.CreateDirectory(folder)
+        Dim books = Function() IO.Directory.GetFiles(folder, "WARN_173_19_1_*.xlsx", IO.SearchOption.AllDirectories)
+        Dim before = books()
         Dim main = MainWindow()
         Try
             Using answers = New ModalAnswers().Answer(Of FrmWARN_173_19_1)(
@@ -138,6 +143,7 @@ Public Class Jobs12_MoreTests
                     f.chk173_1_3_PROC.Checked = True
                     f.btnFilter.PerformClick()
                     listed = f.grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) If(r.Cells("N_PS").Value, "").ToString().Trim()).OrderBy(Function(x) x).ToList()
+                    f.btnExcel.PerformClick()
                     f.btnPrint.PerformClick()
                     last = Jobs12_ToDoTests.ShownReport().ReportSource
                     lastRows = ReportRows().Select(Function(r) CStr(r("N_PS"))).ToList()
@@ -157,6 +163,19 @@ Public Class Jobs12_MoreTests
             Jobs12_ToDoTests.CloseViewers()
             CloseMainWindow()
         End Try
+        ' The workbook of each norm (its template's name) and the UK numbers written in it.
+        Dim written = books().Except(before).ToList()
+        Dim numbers = written.ToDictionary(Function(f) IO.Path.GetFileName(f).Substring(0, IO.Path.GetFileName(f).IndexOf("_" & BCCAS.Current.Bank.REGNB.Replace("/", "_"))),
+            Function(f)
+                Using book As New ClosedXML.Excel.XLWorkbook(f)
+                    Return String.Join(" ", book.Worksheet(1).CellsUsed().Select(Function(c) c.GetString()).Where(Function(c) c.Contains("/1481/")).OrderBy(Function(c) c))
+                End Using
+            End Function)
+        written.ForEach(AddressOf IO.File.Delete)
+        Assert.Equal("12020001/1481/0000/2/1 12020002/1481/0000/6/1", numbers("WARN_173_19_1_1"))
+        Assert.Equal("12020001/1481/0000/2/1", numbers("WARN_173_19_1_2"))
+        Assert.Equal("12020002/1481/0000/6/1", numbers("WARN_173_19_1_3_OSN"))
+        Assert.Equal("12020002/1481/0000/6/1", numbers("WARN_173_19_1_3_PROC"))
     End Sub
 
     ' 12.9 Контроль продления даты завершения у УК с автопролонгацией: the chosen UK are saved as the report's
