@@ -2502,6 +2502,17 @@ Public Class SqlStore
             Dim list = take("TYPE")
             If list = "1" OrElse list = "2" Then rules.Add(Function(r) Normal(Cell(r, If(list = "1", "KODOP_FOR_KONTRAKT", "KODOP_FOR_KREDIT"))) <> "0")
         End If
+        ' The lists of PD entered more than once (11.24, 11.25) keep a PD whose document another PD of the bank has too:
+        ' SPR_CONFIRM_SELECT_DOUBLE by its number and date (N_GTD, D_DOC: the PD card's «Номер ПД», «Дата ПД»), the DT lists
+        ' by the DT number and what «Кроме номера ДТ совпадают также» ticks (@FLAG_KODD, @FLAG_SUMK, @FLAG_D_DOC), _DIF_PS
+        ' on another UK.
+        If name.StartsWith("SPR_CONFIRM_SELECT_DOUBLE") Then
+            Dim same = If(name = "SPR_CONFIRM_SELECT_DOUBLE", {"N_GTD", "D_DOC"}, {"N_GTD"}.Concat({"KODD", "SUMK", "D_DOC"}.Where(Function(c) take("FLAG_" & c) = "1")).ToArray())
+            Dim apart = name.EndsWith("_DIF_PS"), pd As Table = Nothing
+            Dim all = If(tables.TryGetValue("SPR_CONFIRM", pd), pd.Rows, New List(Of Dictionary(Of String, Object)))
+            Dim document = Function(r As Dictionary(Of String, Object)) Normal(Cell(r, "BANK_ID")) & "|" & String.Join("|", same.Select(Function(c) Normal(Cell(r, c))))
+            rules.Add(Function(r) has(r, "N_GTD") AndAlso all.Any(Function(x) x IsNot r AndAlso document(x) = document(r) AndAlso (Not apart OrElse Normal(Cell(x, "PS_ID")) <> Normal(Cell(r, "PS_ID")))))
+        End If
         ' The 173-FZ warnings of art. 19 part 1 para. 2 (advances for imports) are of contracts' UK, para. 3 (a loan's
         ' principal, _OSN, and interest, _PROC) of credit agreements'.
         If name = "CRP_WARNING_173_19_1_2" OrElse name.StartsWith("CRP_WARNING_173_19_1_3") Then rules.Add(Function(r) Normal(Value(r, "IS_CONTRACT")) = If(name.EndsWith("_2"), "1", "0"))

@@ -198,14 +198,17 @@ Public Class Jobs11_CalcReportsTests
         Assert.Equal("<F402_R2>", lines(2))
     End Sub
 
-    ' 11.24 PD entered more than once: with «< все >» clients, groups and UK the report lists the PD of all clients.
+    ' 11.24 PD entered more than once: with «< все >» clients, groups and UK the report lists the PD of all clients whose
+    ' number and date another PD has too, not a PD entered once.
     <Fact>
     Public Sub DoublePD_ShowsThePDOfAllClients()
-        Dim client = SavedClient(db.ConnectionString(), "ООО «Дубль»")
-        ' The PD as its card (FrmSPR_CONFIRMD) saves it, outside any UK.
-        Rows(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@RESIDENT_ID", client, "@PS_ID", 0, "@SPR_ID", 1, "@NPP", 1, "@KODD", "01_3", "@DIRECTION", 1,
-             "@D_PRED", #2/5/2026#, "@D_DOC", #2/2/2026#, "@N_GTD", "10702010/010226/0000333", "@SUMP", 100D, "@VALP", "840", "@SUMK", 100D,
-             "@UID", BCCAS.Current.User.UID, "@RC", 0)
+        Dim client = SavedClient(db.ConnectionString(), "ООО «Дубль»"), other = SavedClient(db.ConnectionString(), "ООО «Дубль-2»")
+        ' The PD as their card (FrmSPR_CONFIRMD) saves them, outside any UK: one document of each client, one entered once.
+        For Each pd In {Tuple.Create(client, "10702010/010226/0000333"), Tuple.Create(other, "10702010/010226/0000333"), Tuple.Create(client, "10702010/010226/0000334")}
+            Rows(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@RESIDENT_ID", pd.Item1, "@PS_ID", 0, "@SPR_ID", 1, "@NPP", 1, "@KODD", "01_3", "@DIRECTION", 1,
+                 "@D_PRED", #2/5/2026#, "@D_DOC", #2/2/2026#, "@N_GTD", pd.Item2, "@SUMP", 100D, "@VALP", "840", "@SUMK", 100D,
+                 "@UID", BCCAS.Current.User.UID, "@RC", 0)
+        Next
         Dim main = MainWindow()
         Using answers = New ModalAnswers().Answer(Of FrmSPR_CONFIRM_DOUBLE)(
             Sub(f)
@@ -223,6 +226,7 @@ Public Class Jobs11_CalcReportsTests
         CloseViewers()
         Assert.Contains("SPR_CONFIRM_SELECT_DOUBLE", shown)
         Assert.Contains("10702010/010226/0000333", shown)
+        Assert.DoesNotContain("10702010/010226/0000334", shown)
     End Sub
 
     ' 11.14 Choose the information sources of 0409664 / 0409402: the sources saved are those the form shows

@@ -346,14 +346,29 @@ Public Class Jobs11_ReportsTests
         Assert.Contains("SPR_CONFIRM", text)
     End Sub
 
-    ' 11.25 Declarations entered more than once.
+    ' 11.25 Declarations entered more than once: by default («только ДТ, введённые для разных УК») the DT entered for two
+    ' UK, not one entered twice for one UK; that unticked, both; never a DT entered once.
     <Fact>
     Public Sub DoubleDT_ShowsTheReport()
-        SeedClient("ООО «Декларант»")
+        Dim client = SavedClient("ООО «Декларант»")
+        Dim uks = {"26021251/1481/0000/1/1", "26021252/1481/0000/1/1"}.Select(Function(n) Insert("UK_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@NAMEB_OFORM", "АО «Банк»",
+                                                                                              "@D_PS", #2/2/2026#, "@N_PS", n, "@NAMER", "ООО «Декларант»")).ToArray()
+        ' The PD as their card (FrmSPR_CONFIRMD) saves them: DT …0251 on both UK, …0252 twice on the first, …0253 once.
+        For Each pd In {Tuple.Create(0, "0251"), Tuple.Create(1, "0251"), Tuple.Create(0, "0252"), Tuple.Create(0, "0252"), Tuple.Create(1, "0253")}
+            Saved("SPR_CONFIRM_INSERT", "@RESIDENT_ID", client, "@PS_ID", uks(pd.Item1), "@SPR_ID", 1, "@NPP", 1, "@KODD", "01_3", "@DIRECTION", 1, "@D_PRED", #2/5/2026#,
+                  "@D_DOC", #2/2/2026#, "@N_GTD", "10702010/020226/000" & pd.Item2, "@SUMP", 100D, "@VALP", "840", "@SUMK", 100D, "@UID", BCCAS.Current.User.UID, "@RC", 0)
+        Next
         Dim form As New FrmSPR_CONFIRM_DOUBLE_GTD()
         Dim text = Run(form, Sub()
                              End Sub, "btnPrint_Click")
         Assert.Contains("SPR_CONFIRM_SELECT_DOUBLE_GTD", text)
+        Assert.Contains("10702010/020226/0000251", text)
+        Assert.DoesNotContain("10702010/020226/0000252", text)
+        form = New FrmSPR_CONFIRM_DOUBLE_GTD()
+        text = Run(form, Sub() form.ChkOnlyDifPS.Checked = False, "btnPrint_Click")
+        Assert.Contains("10702010/020226/0000251", text)
+        Assert.Contains("10702010/020226/0000252", text)
+        Assert.DoesNotContain("10702010/020226/0000253", text)
     End Sub
 
     ' 11.27 UK whose PD sum exceeds the contract sum, to Excel and to the viewer: the UK whose PD up to the date sum 1200 on a
