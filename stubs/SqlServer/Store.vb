@@ -2502,6 +2502,15 @@ Public Class SqlStore
             Dim list = take("TYPE")
             If list = "1" OrElse list = "2" Then rules.Add(Function(r) Normal(Cell(r, If(list = "1", "KODOP_FOR_KONTRAKT", "KODOP_FOR_KREDIT"))) <> "0")
         End If
+        ' A contract list passed a UK (@PS_ID: DOGOVOR_SELECT_BY_PS_ID, the payment card's contract; _LIST_KVALK, its currencies;
+        ' _LAST_NPP, the register's «текущий УК») keeps the contract that UK is registered on (its DOG_ID).
+        If name.StartsWith("DOGOVOR_SELECT") Then
+            Dim uk = take("PS_ID")
+            If uk IsNot Nothing AndAlso uk <> "0" Then
+                Dim contract = Normal(Lookup("PS", "PS_ID", uk, "DOG_ID"))
+                rules.Add(Function(r) Normal(Cell(r, "DOG_ID")) = contract)
+            End If
+        End If
         ' The lists of PD entered more than once (11.24, 11.25) keep a PD whose document another PD of the bank has too:
         ' SPR_CONFIRM_SELECT_DOUBLE by its number and date (N_GTD, D_DOC: the PD card's «Номер ПД», «Дата ПД»), the DT lists
         ' by the DT number and what «Кроме номера ДТ совпадают также» ticks (@FLAG_KODD, @FLAG_SUMK, @FLAG_D_DOC), _DIF_PS

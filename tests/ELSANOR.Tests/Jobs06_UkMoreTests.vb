@@ -346,13 +346,21 @@ Public Class Jobs06_UkMoreTests
         End Using
     End Sub
 
-    ' 6.6 «Добавить платёж своего Банка»: the payment card opens under the UK (its field locked) and, saved, closes
-    ' without saying the UK number was changed.
+    ' 6.6 «Добавить платёж своего Банка»: the payment card opens under the UK (its field locked), proposes the UK's contract
+    ' and its currency, not the client's first contract, and, saved, closes without saying the UK number was changed.
     <Fact>
     Public Sub OwnBankPayment_IsAddedUnderTheUK() ' 6.6
         Using jobs As New DocumentJobs(db)
+            ' The client's first contract, in EUR, as its card (FrmDOGOVOR_Contract) saves it, registered as a UK of its own.
+            Dim first = jobs.Rows("DOGOVOR_INSERT", "@RESIDENT_ID", jobs.ResidentID, "@VID_KONTR", "1", "@PARTNER_ID", jobs.AddPartner("Bosch GmbH"), "@N_KONTR", "EUR-1",
+                                  "@D_KONTR", #1/10/2024#, "@KVALK", "978", "@SUMK", 1000D, "@D_END", #12/31/2025#, "@UID", BCCAS.Current.User.UID,
+                                  "@DOG_ID_ORIGINAL", 0, "@DOG_ID", 0, "@DOG_NPP", 0, "@RC", 0).Rows(0)
+            jobs.Insert("UK_INSERT", "@PS_ID", "@RESIDENT_ID", jobs.ResidentID, "@NAMEB_OFORM", "АО «Банк»", "@D_PS", #1/15/2024#, "@N_PS", "24010001/1481/0000/1/1",
+                        "@DOG_ID", first("DOG_ID"), "@DOG_NPP", first("DOG_NPP"))
             Dim a = Registered(jobs, "24020001/1481/0000/1/1")
             Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+            FrmMDI_UK.RefreshUK(BCCAS.Data.RowSelect.Down, a)
+            Dim proposed As String = Nothing, currencies As String() = Nothing
 
             jobs.Driving(Of FrmUK_Contract)(Sub() frm.Edit(),
                 Sub(card) OnCard(card, Sub()
@@ -360,6 +368,8 @@ Public Class Jobs06_UkMoreTests
                                            CType(Field(card, "tabs"), TabControl).SelectedTab = CType(Field(card, "tabOplataInfo"), TabPage)
                                            WhenOpen(Of FrmOplataD)(
                                                Sub(payment)
+                                                   proposed = Field(payment, "tbN_KONTR").Text
+                                                   currencies = CType(Field(payment, "cmbVALK"), ComboBox).Items.Cast(Of Object).Select(Function(x) x.ToString().Trim()).ToArray()
                                                    Pick(payment, "cmbDIRECTION", "1")
                                                    Field(payment, "cmbKODOP").Text = "10100"
                                                    Pick(payment, "cmbVALP", "840")
@@ -375,6 +385,8 @@ Public Class Jobs06_UkMoreTests
                                            DocumentJobs.Handler(card, "mnuCurrentBank_Click", card, EventArgs.Empty)
                                        End Sub), DialogResult.Yes)
 
+            Assert.Equal("К-2", proposed.Trim())
+            Assert.Equal({"840"}, currencies)
             Assert.Equal({"Платёж добавлен в базу данных."}, jobs.Messages)
             Assert.Equal(a, CInt(jobs.Rows("OPLATA_SELECT_181", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single()("PS_ID")))
         End Using
