@@ -42,6 +42,8 @@ Public Class SqlStore
     Private Shared ReadOnly Verbs As String() = {"SELECT", "SEL", "INSERT", "UPDATE", "SET", "DELETE", "CLOSE", "AUTHORISE"}
     ''' <summary>The columns of a receipt on a 4512-У message that an FNS receipt keeps apart (with _FNS).</summary>
     Private Shared ReadOnly FnsReceipt As String() = {"REPLY", "REPLY_FILENAME", "D_REPLY", "STATUS_CHECK", "OPER", "TEL_OPER"}
+    ''' <summary>Columns a table keeps unique beside its key, led by the bank: a group's name (FrmEDIT_GROUP's RC 30).</summary>
+    Private Shared ReadOnly UniqueColumns As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase) From {{"RESIDENTS_GROUP", "BANK_ID+GROUP_NAME"}}
 
     Public Sub New(folder As String)
         DataFile = Path.Combine(folder, DatabaseName & ".tsv")
@@ -288,11 +290,12 @@ Public Class SqlStore
 
             ' A key of parts led by the bank (a bank's month: F664_TUNER's balance of a currency and account type) is given
             ' whole by the caller: an insert onto a key already kept, or a change onto another row's key, is a duplicate (RC 30,
-            ' FrmTuner664D's «Дублирование информации»).
-            If (verb = "INSERT" OrElse verb = "UPDATE") AndAlso key IsNot Nothing AndAlso key.StartsWith("BANK_ID+") Then
+            ' FrmTuner664D's «Дублирование информации»); so are the columns a table keeps unique beside its key (UniqueColumns).
+            Dim unique = If(key IsNot Nothing AndAlso key.StartsWith("BANK_ID+"), key, If(UniqueColumns.ContainsKey(tableName), UniqueColumns(tableName), Nothing))
+            If (verb = "INSERT" OrElse verb = "UPDATE") AndAlso unique IsNot Nothing Then
                 Dim changed = If(verb = "UPDATE", t.Rows.Where(Function(r) IsKeyRow(r, passed, key)).ToList(), New List(Of Dictionary(Of String, Object)))
                 Dim moved = passed.Where(Function(kv) Not kv.Key.EndsWith("_ORIGINAL")).ToDictionary(Function(kv) kv.Key, Function(kv) kv.Value, StringComparer.OrdinalIgnoreCase)
-                If t.Rows.Any(Function(r) Not changed.Contains(r) AndAlso IsKeyRow(r, moved, key)) Then
+                If t.Rows.Any(Function(r) Not changed.Contains(r) AndAlso IsKeyRow(r, moved, unique)) Then
                     Dim duplicate = StatusAnswer(30)
                     duplicate.Status = 30
                     Return duplicate

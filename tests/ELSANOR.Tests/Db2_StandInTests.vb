@@ -12,11 +12,11 @@ Public Class Db2_StandInTests
     End Sub
 
     ' 3.2 Группы Клиентов Банка: a group added from the register is its creator's; opened again for editing, its
-    ' name and sharing settings stay open to change.
+    ' name and sharing settings stay open to change. A second group of that name is refused.
     <Fact>
     Public Sub ClientGroups_TheCreatorEditsTheGroupAdded()
         Dim name = "Группа " & Guid.NewGuid().ToString("N").Substring(0, 6)
-        Dim shown As String = Nothing, sharingOpen = False, nameOpen = False
+        Dim shown As String = Nothing, sharingOpen = False, nameOpen = False, refused As List(Of String) = Nothing
         Dim main = MainWindow()
         Try
             Using answers = New ModalAnswers().Answer(Of FrmEDIT_GROUP)(
@@ -34,6 +34,8 @@ Public Class Db2_StandInTests
                 Dim register = DirectCast(main.GetMDIForm(MDI.MDIForm.Groups), MDI.IMDI)
                 register.Add()
                 register.Edit()
+                register.Add()
+                refused = answers.Texts.ToList()
             End Using
         Finally
             CloseMainWindow()
@@ -41,6 +43,8 @@ Public Class Db2_StandInTests
         Assert.Equal(name, shown)
         Assert.True(sharingOpen)
         Assert.True(nameOpen)
+        Assert.Contains(refused, Function(t) t.Contains("Группа Клиентов Банка с таким наименованием уже существует."))
+        Assert.Single(Rows(db.ConnectionString(), "RESIDENTS_GROUP_SELECT_181").Rows.Cast(Of DataRow).Where(Function(r) CStr(r("GROUP_NAME")) = name))
     End Sub
 
     ' 3.2 Группы Клиентов Банка: a client un-ticked in the group's editor leaves the group (its members are cleared and
