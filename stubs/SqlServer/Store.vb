@@ -21,7 +21,7 @@ Public Class SqlStore
         Public Table As String
         Public Key As String
         Public Sets As New List(Of List(Of String))
-        ''' <summary>Result columns given as NAME=COLUMN: the column of the table the name answers.</summary>
+        ''' <summary>Result columns given as NAME=COLUMN: the column of the table the name answers (NAME='text': that text).</summary>
         Public Aliases As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
         ''' <summary>A later set written TABLE/COLUMN:first,...: the rows of TABLE whose COLUMN is that of a selected row.</summary>
         Public Links As New Dictionary(Of Integer, String())
@@ -42,6 +42,8 @@ Public Class SqlStore
     Private Shared ReadOnly Verbs As String() = {"SELECT", "SEL", "INSERT", "UPDATE", "SET", "DELETE", "CLOSE", "AUTHORISE"}
     ''' <summary>The columns of a receipt on a 4512-У message that an FNS receipt keeps apart (with _FNS).</summary>
     Private Shared ReadOnly FnsReceipt As String() = {"REPLY", "REPLY_FILENAME", "D_REPLY", "STATUS_CHECK", "OPER", "TEL_OPER"}
+    ''' <summary>Columns a table keeps unique beside its key, led by the bank: a group's name (FrmEDIT_GROUP's RC 30).</summary>
+    Private Shared ReadOnly UniqueColumns As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase) From {{"RESIDENTS_GROUP", "BANK_ID+GROUP_NAME"}}
 
     Public Sub New(folder As String)
         DataFile = Path.Combine(folder, DatabaseName & ".tsv")
@@ -298,11 +300,12 @@ Public Class SqlStore
 
             ' A key of parts led by the bank (a bank's month: F664_TUNER's balance of a currency and account type) is given
             ' whole by the caller: an insert onto a key already kept, or a change onto another row's key, is a duplicate (RC 30,
-            ' FrmTuner664D's «Дублирование информации»).
-            If (verb = "INSERT" OrElse verb = "UPDATE") AndAlso key IsNot Nothing AndAlso key.StartsWith("BANK_ID+") Then
+            ' FrmTuner664D's «Дублирование информации»); so are the columns a table keeps unique beside its key (UniqueColumns).
+            Dim unique = If(key IsNot Nothing AndAlso key.StartsWith("BANK_ID+"), key, If(UniqueColumns.ContainsKey(tableName), UniqueColumns(tableName), Nothing))
+            If (verb = "INSERT" OrElse verb = "UPDATE") AndAlso unique IsNot Nothing Then
                 Dim changed = If(verb = "UPDATE", t.Rows.Where(Function(r) IsKeyRow(r, passed, key)).ToList(), New List(Of Dictionary(Of String, Object)))
                 Dim moved = passed.Where(Function(kv) Not kv.Key.EndsWith("_ORIGINAL")).ToDictionary(Function(kv) kv.Key, Function(kv) kv.Value, StringComparer.OrdinalIgnoreCase)
-                If t.Rows.Any(Function(r) Not changed.Contains(r) AndAlso IsKeyRow(r, moved, key)) Then
+                If t.Rows.Any(Function(r) Not changed.Contains(r) AndAlso IsKeyRow(r, moved, unique)) Then
                     Dim duplicate = StatusAnswer(30)
                     duplicate.Status = 30
                     Return duplicate
@@ -324,6 +327,12 @@ Public Class SqlStore
                     rs.Columns.AddRange(cols)
                     For Each r In rows
                         rs.Rows.Add(cols.Select(Function(c) If(mark IsNot Nothing AndAlso c = "MARK", mark, If(Not TypeOf Cell(r, c) Is DBNull, Cell(r, c), If(info.Aliases.ContainsKey(c), Cell(r, info.Aliases(c)), Computed(c, r))))).ToArray())
+                    Next
+                    ' A result column given as NAME='text' answers that text on every row (the norm a 173-FZ warning names).
+                    For Each c In cols.Where(Function(x) info.Aliases.ContainsKey(x) AndAlso info.Aliases(x).StartsWith("'"))
+                        For Each row In rs.Rows
+                            row(cols.IndexOf(c)) = info.Aliases(c).Trim("'"c)
+                        Next
                     Next
                     res.Sets.Add(rs)
                     current = rows.FirstOrDefault()
@@ -2537,6 +2546,26 @@ Public Class SqlStore
         If name = "VIDOP_SELECT" Then
             Dim list = take("TYPE")
             If list = "1" OrElse list = "2" Then rules.Add(Function(r) Normal(Cell(r, If(list = "1", "KODOP_FOR_KONTRAKT", "KODOP_FOR_KREDIT"))) <> "0")
+        End If
+        ' A contract list passed a UK (@PS_ID: DOGOVOR_SELECT_BY_PS_ID, the payment card's contract; _LIST_KVALK, its currencies;
+        ' _LAST_NPP, the register's «текущий УК») keeps the contract that UK is registered on (its DOG_ID).
+        If name.StartsWith("DOGOVOR_SELECT") Then
+            Dim uk = take("PS_ID")
+            If uk IsNot Nothing AndAlso uk <> "0" Then
+                Dim contract = Normal(Lookup("PS", "PS_ID", uk, "DOG_ID"))
+                rules.Add(Function(r) Normal(Cell(r, "DOG_ID")) = contract)
+            End If
+        End If
+        ' The lists of PD entered more than once (11.24, 11.25) keep a PD whose document another PD of the bank has too:
+        ' SPR_CONFIRM_SELECT_DOUBLE by its number and date (N_GTD, D_DOC: the PD card's «Номер ПД», «Дата ПД»), the DT lists
+        ' by the DT number and what «Кроме номера ДТ совпадают также» ticks (@FLAG_KODD, @FLAG_SUMK, @FLAG_D_DOC), _DIF_PS
+        ' on another UK.
+        If name.StartsWith("SPR_CONFIRM_SELECT_DOUBLE") Then
+            Dim same = If(name = "SPR_CONFIRM_SELECT_DOUBLE", {"N_GTD", "D_DOC"}, {"N_GTD"}.Concat({"KODD", "SUMK", "D_DOC"}.Where(Function(c) take("FLAG_" & c) = "1")).ToArray())
+            Dim apart = name.EndsWith("_DIF_PS"), pd As Table = Nothing
+            Dim all = If(tables.TryGetValue("SPR_CONFIRM", pd), pd.Rows, New List(Of Dictionary(Of String, Object)))
+            Dim document = Function(r As Dictionary(Of String, Object)) Normal(Cell(r, "BANK_ID")) & "|" & String.Join("|", same.Select(Function(c) Normal(Cell(r, c))))
+            rules.Add(Function(r) has(r, "N_GTD") AndAlso all.Any(Function(x) x IsNot r AndAlso document(x) = document(r) AndAlso (Not apart OrElse Normal(Cell(x, "PS_ID")) <> Normal(Cell(r, "PS_ID")))))
         End If
         ' The 173-FZ warnings of art. 19 part 1 para. 2 (advances for imports) are of contracts' UK, para. 3 (a loan's
         ' principal, _OSN, and interest, _PROC) of credit agreements'.
