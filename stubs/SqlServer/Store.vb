@@ -2471,9 +2471,10 @@ Public Class SqlStore
         End If
         ' RESIDENTS_SELECT @GROUP_ID (the main window's «Группа») the group's members (-1, the standard group: all), so the
         ' rows of the group's clients of the search's FIND_* (clients, contracts, UK, PD, payments), of a check report and of
-        ' the 173-FZ warnings' CRP_WARNING_173_19_1_* (by RESIDENT_ID; NULL: all); RESIDENTS_GROUP_SELECT_BY_RESIDENT_ID (the
-        ' client card's groups) the groups of @RESIDENT_ID: by RESIDENTS_GROUPS.
-        If name = "RESIDENTS_SELECT" OrElse name.StartsWith("FIND_") OrElse name = "RESIDENTS_GROUP_SELECT_BY_RESIDENT_ID" OrElse CheckReports.Contains(name) OrElse name.StartsWith("CRP_WARNING_173_19_1_") Then
+        ' the 173-FZ warnings' CRP_WARNING_173_19_1_* and of the mass windows' UK lists PS_SELECT_FOR_* (16.2, 16.3, 16.5)
+        ' (by RESIDENT_ID; NULL: all); RESIDENTS_GROUP_SELECT_BY_RESIDENT_ID (the client card's groups) the groups of
+        ' @RESIDENT_ID: by RESIDENTS_GROUPS.
+        If name = "RESIDENTS_SELECT" OrElse name.StartsWith("FIND_") OrElse name.StartsWith("PS_SELECT_FOR_") OrElse name = "RESIDENTS_GROUP_SELECT_BY_RESIDENT_ID" OrElse CheckReports.Contains(name) OrElse name.StartsWith("CRP_WARNING_173_19_1_") Then
             Dim own = name = "RESIDENTS_GROUP_SELECT_BY_RESIDENT_ID"
             Dim by = If(own, "RESIDENT_ID", "GROUP_ID"), listed = If(own, "GROUP_ID", "RESIDENT_ID")
             Dim v = take(by), members As Table = Nothing
@@ -2501,6 +2502,8 @@ Public Class SqlStore
         ' The payment reports' @FLAG_PS (11.19): 1 the payments with a UK, 2 those without, as @FLAG_UK 1 / 0; 0 all.
         Dim byUk = take("FLAG_PS")
         If byUk = "1" OrElse byUk = "2" Then passed("FLAG_UK") = If(byUk = "1", 1, 0)
+        ' @WITHOUT_CLOSE_PS "*" (16.5) the UK on register, as @FLAG_STATUS 1.
+        If take("WITHOUT_CLOSE_PS") = "*" Then passed("FLAG_STATUS") = 1
         For Each f In {"BLOCK_STATUS:BLOCK", "FLAG_DOGOVOR:DOG_ID", "FLAG_UK:PS_ID", "FLAG_SPD:SPR_ID", "FLAG_KOR:KOR", "FLAG_STATUS:D_CLOSE"}
             Dim column = f.Split(":"c)(1), v = take(f.Split(":"c)(0))
             If v Is Nothing Then Continue For
@@ -2591,7 +2594,11 @@ Public Class SqlStore
                 passed.Remove(k.Substring(0, k.Length - 4))
             Next
         End If
-        If name.StartsWith("OPLATA_SELECT") OrElse name.StartsWith("FIND_") OrElse CheckReports.Contains(name) OrElse (name.StartsWith("UVED_") AndAlso name.EndsWith("_LOG_SELECT")) OrElse name = "SPR_SELECT_BY_RESIDENT_ID" Then
+        ' The ranges X_BEG..X_END and X_S..X_PO and the lists X_LIST, also of the mass windows' lists: PS_SELECT_FOR_CLOSE's UK
+        ' numbers @N_PS_S..@N_PS_PO (16.3), PD_SELECT_FOR_SET_*'s PD dates @D_DOC_BEG..@D_DOC_END (16.6). A text bound is its
+        ' value's start (a UK number's first eight digits).
+        If name.StartsWith("OPLATA_SELECT") OrElse name.StartsWith("FIND_") OrElse CheckReports.Contains(name) OrElse (name.StartsWith("UVED_") AndAlso name.EndsWith("_LOG_SELECT")) OrElse name = "SPR_SELECT_BY_RESIDENT_ID" OrElse
+           name.StartsWith("PS_SELECT_FOR_") OrElse name.StartsWith("PD_SELECT_FOR_") Then
             For Each k In passed.Keys.Where(Function(x) x.EndsWith("_BEG") OrElse x.EndsWith("_END") OrElse x.EndsWith("_LIST") OrElse x.EndsWith("_S") OrElse x.EndsWith("_PO")).ToList()
                 Dim bound = passed(k), column = k.Substring(0, k.LastIndexOf("_"c))
                 passed.Remove(k)
@@ -2605,7 +2612,7 @@ Public Class SqlStore
                                   Dim v = If(CheckReports.Contains(name) OrElse name.StartsWith("FIND_"), Value(r, column), Cell(r, column))
                                   If TypeOf v Is DBNull Then Return False
                                   Dim c = If(TypeOf bound Is Date OrElse TypeOf v Is Date, TdsType.ToDate(v).Date.CompareTo(TdsType.ToDate(bound).Date),
-                                             If(Decimal.TryParse(TdsType.ToText(v), NumberStyles.Float, CultureInfo.InvariantCulture, Nothing), Amount(v).CompareTo(Amount(bound)), String.CompareOrdinal(Normal(v), Normal(bound))))
+                                             If(Decimal.TryParse(TdsType.ToText(v), NumberStyles.Float, CultureInfo.InvariantCulture, Nothing), Amount(v).CompareTo(Amount(bound)), String.CompareOrdinal(Left(Normal(v), Normal(bound).Length), Normal(bound))))
                                   Return If(upper, c <= 0, c >= 0)
                               End Function)
                 End If

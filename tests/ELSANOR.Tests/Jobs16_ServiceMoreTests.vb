@@ -14,8 +14,9 @@ Public Class Jobs16_ServiceMoreTests
         Return Tuple.Create(Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@TYPE", "U"), name)
     End Function
 
-    ' 16.3 Mass deregistration: the chosen UK of the client is closed on the given date and basis, the other stays
-    ' registered, and a protocol of the run is written to the protocol folder.
+    ' 16.3 Mass deregistration: the UK numbered «с … по …» the chosen one's are listed; the chosen UK of the client is
+    ' closed on the given date and basis, the other stays registered, and a protocol of the run is written to the
+    ' protocol folder.
     <Fact>
     Public Sub MassDeregistration_ClosesTheChosenUkAndWritesAProtocol()
         Dim client = NewClient("Снятие")
@@ -26,7 +27,7 @@ Public Class Jobs16_ServiceMoreTests
         Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "close_" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(folder)
         Dim protocols = gPathProtokol
-        Dim listed As String = Nothing
+        Dim listed As String = Nothing, numbered As List(Of Integer) = Nothing
         Dim main = MainWindow()
         Try
             gPathProtokol = folder
@@ -34,7 +35,10 @@ Public Class Jobs16_ServiceMoreTests
                 answers.Answer(Of FrmCloseAllPS)(
                     Sub(f)
                         f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(client.Item2)
+                        f.tbN_PS_C.Text = "16030001"
+                        f.tbN_PS_PO.Text = "16030001"
                         Run(f, "btnSelect_Click")
+                        numbered = f.gridPS.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("PS_ID").Value)).ToList()
                         Dim row = f.gridPS.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PS_ID").Value) = chosen)
                         listed = String.Format("{0} {1} {2:dd.MM.yyyy}", row.Cells("N_PS").Value, row.Cells("N_KONTR").Value, row.Cells("D_KONTR").Value)
                         f.gridPS.ChooseRow(row.Index, True)
@@ -49,6 +53,7 @@ Public Class Jobs16_ServiceMoreTests
                 Run(main, "mnuMassClose_Click")
                 Assert.True(answers.Texts.Any(Function(t) t.Contains("Снято с учета 1 из 1 УК.")), String.Join(" | ", answers.Texts))
             End Using
+            Assert.Equal({chosen}, numbered) ' the UK of the numbers «с 16030001 по 16030001» only
             Assert.Equal("16030001/1481/0000/2/1 К-1603 10.01.2026", listed) ' the UK listed with its contract's number and date
             Dim uk = Function(id As Integer) Rows(db.ConnectionString(), "UK_SELECT", "@PS_ID", id).Rows(0)
             Assert.Equal(gBaseDate.Date, CDate(uk(chosen)("D_CLOSE")).Date)

@@ -103,7 +103,8 @@ Public Class Jobs16_ServiceTests
             CloseMainWindow()
         End Try
     End Sub
-    ' 16.5 Mass set of the «periodic fixed payment» flag: the payments of the chosen UK get it, others keep none.
+    ' 16.5 Mass set of the «periodic fixed payment» flag: the group's UK on register are listed; the payments of the
+    ' chosen UK get it, others keep none.
     <Fact>
     Public Sub MassSetPrizFix_SetsTheFlagOnTheChosenUksPayments()
         Dim name = "ООО «Фикс " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
@@ -113,12 +114,22 @@ Public Class Jobs16_ServiceTests
         Dim otherUk = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", "16050002/1481/0000/2/1", "@NAMER", name, "@PRIZ_138", "2")
         Dim paid = Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@PS_ID", uk)
         Dim kept = Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@PS_ID", otherUk)
-        Dim listed As String = Nothing
+        Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", "16050003/1481/0000/2/1", "@NAMER", name, "@PRIZ_138", "2", "@D_CLOSE", New Date(2026, 3, 1))
+        Dim stranger = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "Вне " & name, "@NAMER_FOR_LIST", "Вне " & name, "@TYPE", "U")
+        Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", stranger, "@N_PS", "16050004/1481/0000/2/1", "@NAMER", "Вне " & name, "@PRIZ_138", "2")
+        ' The group of the client as the group editor (FrmEDIT_GROUP) saves it.
+        Dim group = Insert(db.ConnectionString(), "RESIDENTS_GROUP_INSERT", "@GROUP_ID", "@UID", BCCAS.Current.User.UID, "@GROUP_NAME", "Группа " & name,
+                           "@GROUP_DESCRIPTION", DBNull.Value, "@GROUP_PUBLIC", 1, "@GROUP_CONTROL", 0, "@GROUP_RESIDENTS", 0)
+        Rows(db.ConnectionString(), "RESIDENTS_GROUPS_INSERT", "@GROUP_ID", group, "@RESIDENT_ID", client)
+        Dim listed As String = Nothing, grouped As List(Of Integer) = Nothing
         Dim main = MainWindow()
         Try
             Using answers = New ModalAnswers() With {.Yes = True}
                 answers.Answer(Of FrmSetPRIZ_FIXAllPS)(
                     Sub(f)
+                        f.cmbGroups.SelectedIndex = f.cmbGroups.FindStringExact("Группа " & name)
+                        f.chkWithoutClosePS.Checked = True
+                        grouped = f.gridPS.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("PS_ID").Value)).OrderBy(Function(x) x).ToList()
                         f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(name)
                         Dim row = f.gridPS.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PS_ID").Value) = uk)
                         listed = String.Format("{0} {1} {2:dd.MM.yyyy}", row.Cells("N_PS").Value, row.Cells("N_KONTR").Value, row.Cells("D_KONTR").Value)
@@ -127,6 +138,7 @@ Public Class Jobs16_ServiceTests
                     End Sub)
                 Run(main, "mnuMassSetPrizFix_Click")
             End Using
+            Assert.Equal({uk, otherUk}, grouped) ' the group's client's UK, less the one taken off the register
             Assert.Equal("16050001/1481/0000/2/1 К-1605 10.01.2026", listed) ' the UK listed with its contract's number and date
             Dim flag = Function(id As Integer) Rows(db.ConnectionString(), "OPLATA_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CInt(r("OPL_ID")) = id)("PRIZ_FIX").ToString()
             Assert.Equal("*", flag(paid))
@@ -135,22 +147,29 @@ Public Class Jobs16_ServiceTests
             CloseMainWindow()
         End Try
     End Sub
-    ' 16.6 Mass fill of PD information: the date the statistical form was presented goes onto the chosen PD only.
+    ' 16.6 Mass fill of PD information: the PD of the dates «с … по …» are listed with their UK's number (in the
+    ' correction's list too); the date the statistical form was presented goes onto the chosen PD only.
     <Fact>
     Public Sub MassFillPdInfo_SetsTheDateOnTheChosenPd()
         Dim name = "ООО «ПД " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
         Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@TYPE", "U")
         Dim uk = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", "16060001/1481/0000/2/1", "@NAMER", name, "@PRIZ_138", "2")
-        Dim chosen = Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@PD_ID", "@RESIDENT_ID", client, "@PS_ID", uk, "@N_GTD", "10000000/010124/0000001")
-        Dim kept = Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@PD_ID", "@RESIDENT_ID", client, "@N_GTD", "10000000/010124/0000002")
-        Dim listed As String = Nothing
+        Dim chosen = Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@PD_ID", "@RESIDENT_ID", client, "@PS_ID", uk, "@N_GTD", "10000000/010124/0000001", "@D_DOC", New Date(2026, 1, 10))
+        Dim kept = Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@PD_ID", "@RESIDENT_ID", client, "@N_GTD", "10000000/010124/0000002", "@D_DOC", New Date(2026, 2, 10))
+        Dim listed As String = Nothing, corrected As String = Nothing, dated As List(Of Integer) = Nothing
         Dim main = MainWindow()
         Try
             Using answers = New ModalAnswers() With {.Yes = True}
                 answers.Answer(Of FrmSet_Rekv_PD)(
                     Sub(f)
                         f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(name)
+                        f.tbD_DOC_C.Text = "01.01.2026"
+                        f.tbD_DOC_PO.Text = "31.01.2026"
+                        f.cmbREKV.SelectedIndex = 3 ' «Дата документа-основания корректировки ПД»
+                        corrected = Convert.ToString(f.gridPD.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PD_ID").Value) = chosen).Cells("N_PS").Value)
+                        f.cmbREKV.SelectedIndex = 0
                         Run(f, "btnFiltr_Click")
+                        dated = f.gridPD.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("PD_ID").Value)).ToList()
                         Dim row = f.gridPD.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PD_ID").Value) = chosen)
                         listed = String.Format("{0}", row.Cells("N_PS").Value)
                         f.gridPD.ChooseRow(row.Index, True)
@@ -158,7 +177,9 @@ Public Class Jobs16_ServiceTests
                     End Sub)
                 Run(main, "mnuMassSetPDInfo_Click")
             End Using
+            Assert.Equal({chosen}, dated) ' the PD of January only
             Assert.Equal("16060001/1481/0000/2/1", listed) ' the PD listed with its UK's number
+            Assert.Equal(listed, corrected)
             Dim stat = Function(id As Integer) Rows(db.ConnectionString(), "SPR_CONFIRM_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CInt(r("PD_ID")) = id)("D_PRED_STAT")
             Assert.Equal(gBaseDate.Date, CDate(stat(chosen)).Date)
             Assert.True(IsDBNull(stat(kept)))
