@@ -2071,8 +2071,6 @@ Public Class SqlStore
                                     (Not passed.ContainsKey("UID") OrElse Normal(Cell(m, "UID")) = Normal(passed("UID")))).Select(Function(m) Normal(Cell(m, "RESIDENT_ID"))).ToList()
     End Function
 
-    ''' <summary>*_LOG_USERS_SELECT (the journals of letters and notices made): the users who made the bank's records of the
-    ''' journal (its table *_LOG, by UID), each once, by name (UID_NAME from USERS).</summary>
     ''' <summary>The registers whose «Журнал событий» (FrmLOG) reads LOG_<name>_SELECT, by that name: their tables.</summary>
     Private Shared ReadOnly Journaled As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase) From {
         {"UPOLNOMB", "UPOLNOMB"}, {"RESIDENTS", "RESIDENTS"}, {"UPOLNOMR", "UPOLNOMR"}, {"SCHET", "SCHET"}, {"IN_PART", "IN_PART"},
@@ -2116,6 +2114,8 @@ Public Class SqlStore
         Return res
     End Function
 
+    ''' <summary>*_LOG_USERS_SELECT (the journals of letters and notices made): the users who made the bank's records of the
+    ''' journal (its table *_LOG, by UID), each once, by name (UID_NAME from USERS).</summary>
     Private Function LogUsers(logTable As String, args As List(Of SqlArg)) As CallResult
         Dim bank = Normal(args.First(Function(a) a.Name.Equals("BANK_ID", StringComparison.OrdinalIgnoreCase)).Value)
         Dim log As Table = Nothing, users As Table = Nothing
