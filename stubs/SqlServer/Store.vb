@@ -326,13 +326,9 @@ Public Class SqlStore
                     Dim rs As New ResultSet()
                     rs.Columns.AddRange(cols)
                     For Each r In rows
-                        rs.Rows.Add(cols.Select(Function(c) If(mark IsNot Nothing AndAlso c = "MARK", mark, If(Not TypeOf Cell(r, c) Is DBNull, Cell(r, c), If(info.Aliases.ContainsKey(c), Cell(r, info.Aliases(c)), Computed(c, r))))).ToArray())
-                    Next
-                    ' A result column given as NAME='text' answers that text on every row (the norm a 173-FZ warning names).
-                    For Each c In cols.Where(Function(x) info.Aliases.ContainsKey(x) AndAlso info.Aliases(x).StartsWith("'"))
-                        For Each row In rs.Rows
-                            row(cols.IndexOf(c)) = info.Aliases(c).Trim("'"c)
-                        Next
+                        ' (A result column given as NAME='text' answers that text on every row: the norm a 173-FZ warning names.)
+                        rs.Rows.Add(cols.Select(Function(c) If(mark IsNot Nothing AndAlso c = "MARK", mark, If(info.Aliases.ContainsKey(c) AndAlso info.Aliases(c).StartsWith("'"), CObj(info.Aliases(c).Trim("'"c)),
+                                                            If(Not TypeOf Cell(r, c) Is DBNull, Cell(r, c), If(info.Aliases.ContainsKey(c), Cell(r, info.Aliases(c)), Computed(c, r)))))).ToArray())
                     Next
                     res.Sets.Add(rs)
                     current = rows.FirstOrDefault()
@@ -383,12 +379,15 @@ Public Class SqlStore
                     End If
                 Case "UPDATE", "SET", "DELETE", "CLOSE", "AUTHORISE"
                     Dim rows = t.Rows.Where(Function(r) IsKeyRow(r, passed, key)).ToList()
-                    ' A journal's «Удалить все» (UVED_*_LOG_DELETE) removes the rows its list shows, «Действия» @TYPE too.
-                    If name.StartsWith("UVED_") AndAlso name.EndsWith("_LOG_DELETE") Then rows = rows.Where(Filtered(name.Replace("_DELETE", "_SELECT"), Function(r) True, passed)).ToList()
-                    ' A summary notice (its journal counts X_COUNT) goes whole: every row of its client and DATE_MAKE (Notice).
-                    If name.StartsWith("UVED_") AndAlso name.EndsWith("_LOG_DELETE") AndAlso procs(name.Replace("_DELETE", "_SELECT")).Sets(0).Any(Function(c) c.EndsWith("_COUNT")) Then
-                        Dim notices = New HashSet(Of String)(rows.Select(AddressOf Notice))
-                        rows = t.Rows.Where(Function(r) notices.Contains(Notice(r))).ToList()
+                    ' A journal's «Удалить все» (UVED_*_LOG_DELETE) removes the rows its list shows, «Действия» @TYPE too; a summary
+                    ' notice (its journal counts X_COUNT) goes whole: every row of its client and DATE_MAKE (Notice).
+                    If name.StartsWith("UVED_") AndAlso name.EndsWith("_LOG_DELETE") Then
+                        Dim list = name.Replace("_DELETE", "_SELECT")
+                        rows = rows.Where(Filtered(list, Function(r) True, passed)).ToList()
+                        If procs(list).Sets(0).Any(Function(c) c.EndsWith("_COUNT")) Then
+                            Dim notices = New HashSet(Of String)(rows.Select(AddressOf Notice))
+                            rows = t.Rows.Where(Function(r) notices.Contains(Notice(r))).ToList()
+                        End If
                     End If
                     For Each r In rows
                         Select Case verb
@@ -3681,11 +3680,10 @@ Public Class SqlStore
         Dim rows = If(tables.TryGetValue(tableName, t), t.Rows.Where(Function(r) Normal(Cell(r, "BANK_ID")) = Normal(passed("BANK_ID")) AndAlso
                                                                             Normal(Cell(r, period(0))) = Normal(earlier(0)) AndAlso Normal(Cell(r, period(1))) = Normal(earlier(1))).ToList(), Nothing)
         If rows Is Nothing OrElse rows.Count = 0 Then Return StatusAnswer(30)
-        Dim parts = keys(tableName).Split("+"c)
         For Each r In rows
             Dim copy As New Dictionary(Of String, Object)(r, StringComparer.OrdinalIgnoreCase)
             copy(period(0)) = passed(period(0)) : copy(period(1)) = passed(period(1))
-            t.Rows.RemoveAll(Function(x) parts.All(Function(k) Normal(Cell(x, k)).Replace(ChrW(0), "") = Normal(Cell(copy, k)).Replace(ChrW(0), "")))
+            t.Rows.RemoveAll(Function(x) IsKeyRow(x, copy, keys(tableName)))
             AddRow(tableName, t, copy)
         Next
         Return StatusAnswer(0)
