@@ -2501,8 +2501,8 @@ Public Class SqlStore
         ' The payment reports' @FLAG_PS (11.19): 1 the payments with a UK, 2 those without, as @FLAG_UK 1 / 0; 0 all.
         Dim byUk = take("FLAG_PS")
         If byUk = "1" OrElse byUk = "2" Then passed("FLAG_UK") = If(byUk = "1", 1, 0)
-        ' @WITHOUT_CLOSE_PS "*" (16.5) the UK on register, as @FLAG_STATUS 1.
-        If take("WITHOUT_CLOSE_PS") = "*" Then passed("FLAG_STATUS") = 1
+        ' @WITHOUT_CLOSE_PS "*" (16.5) the UK on register, as @FLAG_STATUS 1; PS_SELECT_FOR_CLOSE (16.3) lists only those.
+        If take("WITHOUT_CLOSE_PS") = "*" OrElse name = "PS_SELECT_FOR_CLOSE" Then passed("FLAG_STATUS") = 1
         For Each f In {"BLOCK_STATUS:BLOCK", "FLAG_DOGOVOR:DOG_ID", "FLAG_UK:PS_ID", "FLAG_SPD:SPR_ID", "FLAG_KOR:KOR", "FLAG_STATUS:D_CLOSE"}
             Dim column = f.Split(":"c)(1), v = take(f.Split(":"c)(0))
             If v Is Nothing Then Continue For

@@ -16,7 +16,7 @@ Public Class Jobs16_ServiceMoreTests
 
     ' 16.3 Mass deregistration: the UK numbered «с … по …» the chosen one's are listed; the chosen UK of the client is
     ' closed on the given date and basis, the other stays registered, and a protocol of the run is written to the
-    ' protocol folder.
+    ' protocol folder. The list applied then with no filter set leaves the closed UK out and keeps the other.
     <Fact>
     Public Sub MassDeregistration_ClosesTheChosenUkAndWritesAProtocol()
         Dim client = NewClient("Снятие")
@@ -27,7 +27,7 @@ Public Class Jobs16_ServiceMoreTests
         Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "close_" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(folder)
         Dim protocols = gPathProtokol
-        Dim listed As String = Nothing, numbered As List(Of Integer) = Nothing
+        Dim listed As String = Nothing, numbered As List(Of Integer) = Nothing, registered As List(Of Integer) = Nothing
         Dim main = MainWindow()
         Try
             gPathProtokol = folder
@@ -49,6 +49,11 @@ Public Class Jobs16_ServiceMoreTests
                         ' turned off, and is answered «Нет».
                         AddHandler f.btnPrint.EnabledChanged, Sub() answers.Yes = False
                         Run(f, "btnPrint_Click")
+                        f.cmbResidents.SelectedIndex = 0
+                        f.tbN_PS_C.Text = ""
+                        f.tbN_PS_PO.Text = ""
+                        Run(f, "btnSelect_Click")
+                        registered = f.gridPS.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("PS_ID").Value)).ToList()
                     End Sub)
                 Run(main, "mnuMassClose_Click")
                 Assert.True(answers.Texts.Any(Function(t) t.Contains("Снято с учета 1 из 1 УК.")), String.Join(" | ", answers.Texts))
@@ -59,6 +64,8 @@ Public Class Jobs16_ServiceMoreTests
             Assert.Equal(gBaseDate.Date, CDate(uk(chosen)("D_CLOSE")).Date)
             Assert.Equal("6.1.1", uk(chosen)("O_CLOSE"))
             Assert.True(IsDBNull(uk(kept)("D_CLOSE")))
+            Assert.DoesNotContain(chosen, registered) ' the closed UK no longer in the list of those on register
+            Assert.Contains(kept, registered)
             Dim protocol = IO.File.ReadAllText(IO.Directory.GetFiles(folder, "Протокол массового снятия с учета от *.txt").Single(), Text.Encoding.Default)
             Assert.Contains("16030001/1481/0000/2/1", protocol)
             Assert.DoesNotContain("16030002/1481/0000/2/1", protocol)
