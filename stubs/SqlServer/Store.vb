@@ -3124,7 +3124,8 @@ Public Class SqlStore
     ''' <summary>The exchange journals (4512-У, 788-П, 4498-У) and their details: a status column answered by its name
     ''' (StatusNames); an archive journal (U4512_*_SELECT, P788_*_ARJ_SELECT) counts each archive's messages (its rows of the
     ''' _DETAILS table by FILE_ID): all (COUNT_PS, COUNT_EC, COUNT_ES), sent (_SEND: STATUS_CHECK NULL), accepted (_ACSEPT: 0)
-    ''' and refused (_ERROR: 1), and tells whether one was refused (STATUS_CHECK_DESCR «Есть», else «Нет»).</summary>
+    ''' and refused (_ERROR: 1), and tells whether one was refused (STATUS_CHECK_DESCR «Есть», else «Нет»); the 4498-У one
+    ''' (U4498_ARHOS_SELECT) keeps its messages by ARJ_ID, their status in KVIT_REZ_ES, and counts nothing here.</summary>
     Private Sub ArchiveJournal(name As String, rs As ResultSet, passed As Dictionary(Of String, Object))
         Dim status = Function(v As Object) If(TypeOf v Is DBNull, "", Normal(v))
         For Each entry In StatusNames.Where(Function(x) x.Key.Split(" "c).Length = 1 OrElse name.Contains(x.Key.Split(" "c)(0)))
@@ -3135,22 +3136,23 @@ Public Class SqlStore
                 If named IsNot Nothing Then row(column) = named
             Next
         Next
-        Dim details As Table = Nothing, file = rs.Columns.IndexOf("FILE_ID")
-        If Not (name.StartsWith("U4512_") OrElse name.StartsWith("P788_")) OrElse Not name.EndsWith("_SELECT") OrElse file < 0 Then Return
+        Dim es = name = "U4498_ARHOS_SELECT", key = If(es, "ARJ_ID", "FILE_ID"), check = If(es, "KVIT_REZ_ES", "STATUS_CHECK")
+        Dim details As Table = Nothing, file = rs.Columns.IndexOf(key)
+        If Not (name.StartsWith("U4512_") OrElse name.StartsWith("P788_") OrElse es) OrElse Not name.EndsWith("_SELECT") OrElse file < 0 Then Return
         If Not tables.TryGetValue(name.Substring(0, name.Length - "_SELECT".Length) & "_DETAILS", details) Then details = New Table()
-        For Each row In rs.Rows
-            Dim own = details.Rows.Where(Function(d) Normal(Cell(d, "FILE_ID")) = Normal(row(file))).ToList()
+        Dim owned = Function(row As Object()) details.Rows.Where(Function(d) Normal(Cell(d, key)) = Normal(row(file))).ToList()
+        For Each row In rs.Rows.Where(Function(x) Not es)
+            Dim own = owned(row)
             For Each c In rs.Columns.Where(Function(x) x.StartsWith("COUNT_")).ToList()
                 Dim wanted = If(c.EndsWith("_SEND"), "", If(c.EndsWith("_ACSEPT"), "0", If(c.EndsWith("_ERROR"), "1", "*")))
                 row(rs.Columns.IndexOf(c)) = own.Where(Function(d) wanted = "*" OrElse status(Cell(d, "STATUS_CHECK")) = wanted).Count()
             Next
             If rs.Columns.Contains("STATUS_CHECK_DESCR") Then row(rs.Columns.IndexOf("STATUS_CHECK_DESCR")) = If(own.Any(Function(d) status(Cell(d, "STATUS_CHECK")) = "1"), "Есть", "Нет")
         Next
-        ' «Только … квитанция(и) о непринятии» (@STATUS_MINUS_CHECK 1) keeps the archives with a message refused, «Только …
-        ' Отправлено ожидает квитанции» (@STATUS_NULL 1) those with a message still waiting (COUNT_*_ERROR, COUNT_*_SEND).
-        For Each flag In {"STATUS_MINUS_CHECK:_ERROR", "STATUS_NULL:_SEND"}.Where(Function(x) passed.ContainsKey(x.Split(":"c)(0)) AndAlso Normal(passed(x.Split(":"c)(0))) = "1")
-            Dim count = rs.Columns.FindIndex(Function(c) c.StartsWith("COUNT_") AndAlso c.EndsWith(flag.Split(":"c)(1)))
-            If count >= 0 Then rs.Rows.RemoveAll(Function(row) Amount(row(count)) = 0)
+        ' «Только … квитанция(и) (ИЭС) о непринятии (об отказе)» (@STATUS_MINUS_CHECK 1) keeps the archives with a message
+        ' refused (status 1), «Только … Отправлено, ожидает …» (@STATUS_NULL 1) those with a message still waiting (NULL).
+        For Each flag In {"STATUS_MINUS_CHECK:1", "STATUS_NULL:"}.Where(Function(x) passed.ContainsKey(x.Split(":"c)(0)) AndAlso Normal(passed(x.Split(":"c)(0))) = "1")
+            rs.Rows.RemoveAll(Function(row) Not owned(row).Any(Function(d) status(Cell(d, check)) = flag.Split(":"c)(1)))
         Next
     End Sub
 

@@ -616,7 +616,8 @@ Public Class Jobs13_BuildTests
     ' 13.26 Журнал регистрации архивных файлов ЭС then lists that archive; «Прием ИЭС» stores the CB's IES on it (the status
     ' named), and the archive is deleted; before, its «Детализация» lists the archive's message with its violation («Всего
     ' ЭС» 1), number, date and time made, status named; «Удалить информацию ИЭС» clears the stored IES (its file, date,
-    ' status, operator), and the status filter «Отправлен» lists the archive so named.
+    ' status, operator), and the status filter «Отправлен» lists the archive so named. An IES «принят» received then, the
+    ' filter «Принят» lists the archive, but not with «Только … ИЭС об отказе в принятии ЭС»: none of its ES was refused.
     <Fact>
     Public Sub ViolationsMessage_WritesTheMessageAndPacksItIntoTheArchive()
         ReadBCCASSET()
@@ -672,7 +673,11 @@ Public Class Jobs13_BuildTests
             "<UV><IDNOR>" & regnb.Substring(0, 4) & "_" & regnb.Substring(5, 4) & "</IDNOR><ARH>" & arj & "</ARH>" &
             "<REZ_ARH>Архивный файл не принят</REZ_ARH><DATE_UV>10.01.2024</DATE_UV><TIME_UV>12:00:00</TIME_UV><OPER>Петров</OPER><TEL_OPER>1</TEL_OPER></UV>")
         Dim listed As New List(Of String), stored As DataRow = Nothing, messagesShown As New List(Of String), countOs As Object = Nothing
-        Dim cleared As String = Nothing, sent As String = Nothing
+        Dim cleared As String = Nothing, sent As String = Nothing, accepted As New List(Of Boolean)
+        Dim iesAccepted = NewFolder()
+        File.WriteAllText(Path.Combine(iesAccepted, "UV_2.xml"),
+            "<UV><IDNOR>" & regnb.Substring(0, 4) & "_" & regnb.Substring(5, 4) & "</IDNOR><ARH>" & arj & "</ARH>" &
+            "<REZ_ARH>Архивный файл принят</REZ_ARH><DATE_UV>11.01.2024</DATE_UV><TIME_UV>12:00:00</TIME_UV><OPER>Петров</OPER><TEL_OPER>1</TEL_OPER></UV>")
         main = MainWindow()
         Try
             Using answers = New ModalAnswers().
@@ -701,7 +706,12 @@ Public Class Jobs13_BuildTests
                 Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("Ошибка"))
                 Assert.Contains(answers.Texts, Function(t) t.Contains("Сохранено ИЭС: 1."))
             End Using
-            Using answers = New ModalAnswers().Answer(Of Frm4498U_ARHOS_JOURNAL)(
+            Using answers = New ModalAnswers().Answer(Of Frm4498U_ES_KVIT)(
+                Sub(f)
+                    f.tbPathToKVIT.Text = iesAccepted
+                    f.btnSelect.PerformClick()
+                    f.btnSaveKvitok.PerformClick()
+                End Sub).Answer(Of Frm4498U_ARHOS_JOURNAL)(
                 Sub(f)
                     Dim grid = CType(f.GridDoc, DataGridView)
                     grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells("ARJ_ID").Value) = id).Cells("ARJ_FILENAME")
@@ -711,6 +721,13 @@ Public Class Jobs13_BuildTests
                     f.cmbPR_KVITOK_USL.SelectedIndex = 1
                     f.btnSelect.PerformClick()
                     sent = grid.Rows.Cast(Of DataGridViewRow).Where(Function(r) CInt(r.Cells("ARJ_ID").Value) = id).Select(Function(r) CStr(r.Cells("KVIT_REZ_ARH_DESCR").Value)).FirstOrDefault()
+                    f.btnKVITOK.PerformClick()
+                    f.cmbPR_KVITOK_USL.SelectedIndex = 2
+                    For Each refusedOnly In {False, True, False}
+                        f.chkSTATUS_MINUS_CHECK.Checked = refusedOnly
+                        f.btnSelect.PerformClick()
+                        accepted.Add(grid.Rows.Cast(Of DataGridViewRow).Any(Function(r) CInt(r.Cells("ARJ_ID").Value) = id))
+                    Next
                     grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells("ARJ_ID").Value) = id).Cells("ARJ_FILENAME")
                     f.btnDel.PerformClick()
                 End Sub)
@@ -725,6 +742,7 @@ Public Class Jobs13_BuildTests
         Assert.Equal({String.Format("{0} 1 {1} {2:dd.MM.yyyy} {3:dd.MM.yyyy HH:mm:ss} Отправлено, ожидает ИЭС о принятии ( об отказе в принятии )", osName, archive("NUM_ARJ"), archive("DATE_F"), archive("ARJ_D_CREATE"))}, messagesShown)
         Assert.Equal("|||||", cleared)
         Assert.Equal("Отправлен", sent)
+        Assert.Equal({True, False, True}, accepted) ' «Принят» lists it; with «Только … об отказе» it is left out
         Assert.Equal("1|Не принят", countOs)
         Assert.Equal({"2", "Петров", "UV_1.xml"}, {stored("KVIT_REZ_ARH").ToString(), stored("KVIT_OPER").ToString(), stored("KVIT_FILENAME").ToString()})
         Assert.DoesNotContain(Rows(db.ConnectionString(), "U4498_ARHOS_SELECT").Rows.Cast(Of DataRow), Function(r) CInt(r("ARJ_ID")) = id)
