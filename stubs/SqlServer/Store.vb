@@ -168,6 +168,7 @@ Public Class SqlStore
             If details IsNot Nothing Then Return details
             If name = "OTCHET_OPLATA_2" Then Return PaymentsReport(args)
             If CheckReports.Contains(name) Then Return CheckReport(name, args)
+            If name.StartsWith("PRINT_WARN_PS_") AndAlso name.EndsWith("_DETAILS") Then Return WarningDetails(name, args)
             If name = "CRP_LIST_CONFIRM_PLUS" OrElse name = "CRP_LIST_CONFIRM_MINUS" Then Return DocumentsBySide(name, args)
             If name = "CRP_VBK_CONFIRM_138" AndAlso args.Any(Function(x) x.Name.Equals("PR_N_RAZDEL_VBK", StringComparison.OrdinalIgnoreCase) AndAlso Not TypeOf x.Value Is DBNull) Then Return DocumentsOfSubsection(name, args)
             If name = "VK_INFORMER_UPDATE" OrElse name = "VK_INFORMER_GET_UPDATE_RESULTS" Then Return InformerAnalysis(name, args)
@@ -450,6 +451,15 @@ Public Class SqlStore
                 End If
             End If
             If (name = "U4512_LIST_ECVT" OrElse name = "U4512_LIST_ECKR") AndAlso res.Sets.Count > 0 Then CopyExtensions(res.Sets(0))
+            ' A 173-FZ warning's expected date (D_OZHID) is its UK's end of obligations (D_END, its contract's), D_OZHID_WORK the
+            ' working day after it.
+            If name.StartsWith("CRP_WARNING_173_19_1_") AndAlso selected IsNot Nothing Then
+                For i = 0 To selected.Count - 1
+                    Dim ending = Value(selected(i), "D_END")
+                    res.Sets(0).Rows(i)(res.Sets(0).Columns.IndexOf("D_OZHID")) = ending
+                    res.Sets(0).Rows(i)(res.Sets(0).Columns.IndexOf("D_OZHID_WORK")) = If(TypeOf ending Is Date, CObj(AddWorkDays(CDate(ending).Date, 1)), ending)
+                Next
+            End If
             If name.EndsWith("_DETAILS_SELECT_WITH_KVIT_FNS") AndAlso res.Sets.Count > 0 Then MessagesWithArchive(name, res.Sets(0), passed)
             If selected IsNot Nothing Then ArchiveJournal(name, res.Sets(0), passed)
             If name.StartsWith("UVED_") AndAlso name.EndsWith("_LOG_SELECT") AndAlso selected IsNot Nothing Then OnePerNotice(res.Sets(0), selected)
@@ -2030,8 +2040,7 @@ Public Class SqlStore
     ''' F2_R62_G3_DATE), SUM_IZM_VALK_PLUS/_MINUS the debt accrued in the new currency / written off in the old (FrmZADOLD:
     ''' PS_IZMEN_ZADOL, KOD 00151 / 00152); SUM_ZADOL = initial + the saldo + plus - minus.</summary>
     Private Function Settlement(r As Dictionary(Of String, Object), key As String, calc As Object, debt As Boolean) As Dictionary(Of String, Object)
-        Dim kept = Function(t As String, dated As String) If(tables.ContainsKey(t), tables(t).Rows, New List(Of Dictionary(Of String, Object))).Where(
-            Function(x) Normal(Value(x, key)) = Normal(Cell(r, key)) AndAlso (TypeOf calc Is DBNull OrElse TypeOf Cell(x, dated) Is DBNull OrElse TdsType.ToDate(Cell(x, dated)).Date <= TdsType.ToDate(calc).Date)).ToList()
+        Dim kept = Function(t As String, dated As String) RecordsOf(t, dated, key, r, calc)
         Dim sum = Function(rows As List(Of Dictionary(Of String, Object)), column As String, codes As String()) rows.Where(Function(x) codes.Contains(Normal(Cell(x, column)))).Sum(Function(x) Amount(Cell(x, "SUMK")))
         Dim paid = kept("OPLATA", "D_REFER"), pd = kept("SPR_CONFIRM", "D_DOC").Where(Function(x) TypeOf Cell(x, "PR_NOT_SALDO") Is DBNull).ToList(), changed = kept("PS_IZMEN_ZADOL", "D_IZM")
         Dim g3 = sum(paid, "DIRECTION", {"1", "7", "8"}), g4 = sum(paid, "DIRECTION", {"2", "9", "0"}), p = {"1", "2", "3", "4"}.Select(Function(k) sum(pd, "PRIZ_POST", {k})).ToArray()
@@ -2045,6 +2054,42 @@ Public Class SqlStore
         s("SUM_R7_3") = Cell(r, "F2_R62_G2") : s("SUM_R7_3_DATE") = Cell(r, "F2_R62_G3_DATE")
         s("SUM_ZADOL") = Amount(Cell(r, "F2_R62_G2")) + g3 + p(3) + p(2) - g4 - p(1) - p(0) + plus - minus
         Return s
+    End Function
+
+    ''' <summary>The records of a table (payments, PD, ...) of a UK (key PS_ID) or contract (DOG_ID) dated (column dated) up to calc
+    ''' (NULL: all; a record without a date too).</summary>
+    Private Function RecordsOf(t As String, dated As String, key As String, r As Dictionary(Of String, Object), calc As Object) As List(Of Dictionary(Of String, Object))
+        Return If(tables.ContainsKey(t), tables(t).Rows, New List(Of Dictionary(Of String, Object))).Where(
+            Function(x) Normal(Value(x, key)) = Normal(Cell(r, key)) AndAlso (TypeOf calc Is DBNull OrElse TypeOf Cell(x, dated) Is DBNull OrElse TdsType.ToDate(Cell(x, dated)).Date <= TdsType.ToDate(calc).Date)).ToList()
+    End Function
+
+    ''' <summary>The graphs of a 173-FZ warning's «Подробности» (PRINT_WARN_PS_&lt;norm&gt;_G_&lt;graph&gt;_DETAILS) that list a UK's
+    ''' payments (by DIRECTION) or PD (by PRIZ_POST), by their titles: the expected receipts (IV_I 4) the PD of the resident's
+    ''' performance (1, 2); the expected repayment of an advance or a loan (IV_II 4, V_I 4) the debits (2, 9, 0); the sums credited
+    ''' (IV_I 5, V_I 5, V_II 5) and returned (IV_II 6) the credits (1, 7, 8); the goods received (IV_II 5) the PD of the
+    ''' non-resident's performance (3, 4).</summary>
+    Private Shared ReadOnly WarningGraphs As New Dictionary(Of String, String()) From {
+        {"IV_I_G_234", {"1", "2"}}, {"IV_II_G_234", {"2", "9", "0"}}, {"V_I_G_234", {"2", "9", "0"}}, {"IV_II_G_5", {"3", "4"}},
+        {"IV_I_G_5", {"1", "7", "8"}}, {"V_I_G_5", {"1", "7", "8"}}, {"V_II_G_5", {"1", "7", "8"}}, {"IV_II_G_6", {"1", "7", "8"}}}
+
+    ''' <summary>PRINT_WARN_PS_*_DETAILS (FrmWARN_173_19_1's «Подробности»): the payments (OPLATA) or PD (SPR_CONFIRM), as its
+    ''' procedures.tsv line names, of the UK @PS_ID up to @D_OZHID (RecordsOf: payments by D_REFER, PD by D_DOC) its graph
+    ''' takes (WarningGraphs); a graph the stand-in keeps nothing for (the interest expected, the obligations fulfilled
+    ''' otherwise) lists none.</summary>
+    Private Function WarningDetails(name As String, args As List(Of SqlArg)) As CallResult
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#") AndAlso Not a.IsOutput).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim graph = name.Substring("PRINT_WARN_PS_".Length, name.Length - "PRINT_WARN_PS_".Length - "_DETAILS".Length), table = procs(name).Table
+        Dim uk As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {{"PS_ID", passed("PS_ID")}}
+        Dim rows = If(WarningGraphs.ContainsKey(graph), RecordsOf(table, If(table = "OPLATA", "D_REFER", "D_DOC"), "PS_ID", uk, passed("D_OZHID")).Where(
+            Function(x) WarningGraphs(graph).Contains(Normal(Cell(x, If(table = "OPLATA", "DIRECTION", "PRIZ_POST"))))), Enumerable.Empty(Of Dictionary(Of String, Object))())
+        Dim res As New CallResult()
+        Dim rs As New ResultSet()
+        rs.Columns.AddRange(procs(name).Sets(0))
+        For Each r In rows
+            rs.Rows.Add(rs.Columns.Select(Function(c) Value(r, c)).ToArray())
+        Next
+        res.Sets.Add(rs)
+        Return res
     End Function
 
     ''' <summary>The rows of a table a report's filters ask for: those Filtered takes (the clients of the group @GROUP_ID, a pair

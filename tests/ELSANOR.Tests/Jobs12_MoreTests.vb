@@ -14,6 +14,15 @@ Public Class Jobs12_MoreTests
         Return data.Single().Rows.Cast(Of DataRow)()
     End Function
 
+    ''' <summary>The documents (payment references, PD numbers) of the tag a shown report's subreports were handed, by graph:
+    ''' "4 A B | 5 | 6 C".</summary>
+    Private Shared Function GraphDocuments(tag As String) As String
+        Dim tables = GetType(CrystalDecisions.CrystalReports.Engine.ReportDocument).GetProperty("Tables", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Return String.Join(" | ", CType(Jobs12_ToDoTests.ShownReport().ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument).Subreports.Select(
+            Function(s) String.Join(" ", {s.Name.Split(" "c)(4)}.Concat(CType(tables.GetValue(s), IList(Of DataTable)).SelectMany(Function(t) t.Rows.Cast(Of DataRow)()).
+                Select(Function(r) r(If(r.Table.Columns.Contains("N_REFER"), "N_REFER", "N_GTD")).ToString()).Where(Function(n) n.EndsWith(tag)).Select(Function(n) n.Split("-"c)(0)).OrderBy(Function(n) n)))))
+    End Function
+
     ''' <summary>
     ''' A client, its counterparty, its import contract with automatic prolongation and a UK on it, each as its card saves it
     ''' (FrmRESIDENT, FrmIn_PartnerD, FrmDOGOVOR_Contract, FrmUK_Contract); the UK's contract columns are the database's.
@@ -106,13 +115,30 @@ Public Class Jobs12_MoreTests
     ' warning report of item 1 with those rows to the viewer. With all four norms ticked, items 2 (a contract's UK) and
     ' 3 (a credit agreement's UK: principal and interest) list their UK too, with no blank lines; their reports likewise;
     ' «Excel» writes each norm's UK into its own workbook. A group of the client chosen instead («< все >» clients) lists
-    ' the same UK, not those of a client outside it.
+    ' the same UK, not those of a client outside it. Each row's «Ожидаемый срок» is its contract's end (the next column the
+    ' working day after it), and «Подробности» on a row of each norm shows, by graph, that UK's payments and PD dated up
+    ' to it: expected receipts the goods shipped, expected repayments the sums paid out, credited or returned the sums
+    ' received, received the goods received; a payment after the date is left out.
     <Fact>
     Public Sub Warning173_ShowsTheClientsUkInTheReport()
-        Dim name = "ООО «Ожидание " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
+        Dim tag = Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim name = "ООО «Ожидание " & tag & "»"
         Dim ids = NewClientWithUk(name, "12020001/1481/0000/2/1")
-        ' A credit agreement's UK of the client, as the credit UK card (FrmUK_Credit) adds it.
-        Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", ids(0), "@NAMEB_OFORM", "АО «Банк»", "@D_PS", New Date(2026, 2, 2), "@N_PS", "12020002/1481/0000/6/1", "@NAMER", name)
+        ' A credit agreement of the client and its UK, as the credit agreement card and the credit UK card (FrmUK_Credit) add them.
+        Dim credit = Rows(db.ConnectionString(), "DOGOVOR_INSERT", "@RESIDENT_ID", ids(0), "@VID_KONTR", "6", "@N_KONTR", "З-12020002", "@D_KONTR", New Date(2026, 1, 20),
+                          "@KVALK", "840", "@SUMK", 5000D, "@D_END", New Date(2027, 6, 30), "@UID", BCCAS.Current.User.UID, "@DOG_ID_ORIGINAL", 0, "@DOG_ID", 0, "@DOG_NPP", 0, "@RC", 0).Rows(0)
+        Dim creditUk = Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", ids(0), "@NAMEB_OFORM", "АО «Банк»", "@D_PS", New Date(2026, 2, 2), "@N_PS", "12020002/1481/0000/6/1",
+                              "@NAMER", name, "@DOG_ID", credit("DOG_ID"), "@DOG_NPP", credit("DOG_NPP"))
+        ' The UK's payments as their card (FrmOplataD) saves them and PD as theirs (FrmPDD), each named by its kind and the tag.
+        For Each p In {Tuple.Create(ids(1), "1", "IN", #3/4/2026#), Tuple.Create(ids(1), "2", "OUT", #3/5/2026#), Tuple.Create(ids(1), "1", "LATE", #2/1/2027#),
+                       Tuple.Create(creditUk, "2", "LOAN", #3/6/2026#), Tuple.Create(creditUk, "1", "BACK", #5/6/2026#)}
+            Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", ids(0), "@PS_ID", p.Item1, "@NPP", 1, "@DIRECTION", p.Item2, "@KODOP", "10100", "@VALP", "840", "@SUMP", 100D,
+                   "@VALK", "840", "@SUMK", 100D, "@D_PLAT", p.Item4, "@N_PLAT", "ПП-" & tag, "@D_REFER", p.Item4, "@N_REFER", p.Item3 & "-" & tag, "@PRIZ_138", "2", "@UID", BCCAS.Current.User.UID)
+        Next
+        For Each sign In {"2", "3"}
+            Rows(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@RESIDENT_ID", ids(0), "@PS_ID", ids(1), "@N_GTD", "PD" & sign & "-" & tag, "@KODD", "01_3", "@DIRECTION", "2", "@D_PRED", #4/2/2026#,
+                 "@D_DOC", #4/1/2026#, "@SUMP", 300D, "@VALP", "840", "@VALK", "840", "@SUMK", 300D, "@PRIZ_138", "2", "@PRIZ_POST", sign, "@UID", BCCAS.Current.User.UID, "@PD_ID", 0, "@RC", 0)
+        Next
         NewClientWithUk(name.Replace("Ожидание", "Вне группы"), "12020003/1481/0000/2/1")
         ' The group of the client as the group editor (FrmEDIT_GROUP) saves it.
         Dim group = "Предупреждение " & name
@@ -121,6 +147,7 @@ Public Class Jobs12_MoreTests
         Rows(db.ConnectionString(), "RESIDENTS_GROUPS_INSERT", "@GROUP_ID", groupId, "@RESIDENT_ID", ids(0))
         Dim first As Object = Nothing, last As Object = Nothing
         Dim firstRows As List(Of String) = Nothing, lastRows As List(Of String) = Nothing, listed As List(Of String) = Nothing, byGroup As List(Of String) = Nothing
+        Dim details As New List(Of String)
         Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), BCCAS.Application.ApplicationInfo.Code)
         IO.Directory.CreateDirectory(folder)
         Dim books = Function() IO.Directory.GetFiles(folder, "WARN_173_19_1_*.xlsx", IO.SearchOption.AllDirectories)
@@ -143,6 +170,12 @@ Public Class Jobs12_MoreTests
                     f.chk173_1_3_PROC.Checked = True
                     f.btnFilter.PerformClick()
                     listed = f.grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) If(r.Cells("N_PS").Value, "").ToString().Trim()).OrderBy(Function(x) x).ToList()
+                    For Each row In f.grid.Rows.Cast(Of DataGridViewRow)().ToList()
+                        f.grid.CurrentCell = row.Cells("NAMER")
+                        f.btnDetails.PerformClick()
+                        details.Add(row.Cells("PUNKT").FormattedValue.ToString().Replace("173-ФЗ статья 19 часть 1 ", "") & " " & row.Cells("N_PS").FormattedValue.ToString().Substring(0, 8) & " " &
+                                    row.Cells("D_OZHID").FormattedValue.ToString() & " " & row.Cells("D_OZHID_WORK").FormattedValue.ToString() & ": " & GraphDocuments(tag))
+                    Next
                     f.btnExcel.PerformClick()
                     f.btnPrint.PerformClick()
                     last = Jobs12_ToDoTests.ShownReport().ReportSource
@@ -159,6 +192,11 @@ Public Class Jobs12_MoreTests
             Assert.IsType(Of WARN_173_19_1_3_PROC)(last)
             Assert.Equal({"12020002/1481/0000/6/1"}, lastRows)
             Assert.Equal(listed, byGroup)
+            Assert.Equal({"пункт 1 12020001 31.12.2026 01.01.2027: 4 PD2 | 5 IN | 6",
+                          "пункт 1 12020002 30.06.2027 01.07.2027: 4 | 5 BACK | 6",
+                          "пункт 2 12020001 31.12.2026 01.01.2027: 4 OUT | 5 PD3 | 6 IN | 7",
+                          "пункт 3 (основной долг) 12020002 30.06.2027 01.07.2027: 4 LOAN | 5 BACK | 6",
+                          "пункт 3 (процентные платежи) 12020002 30.06.2027 01.07.2027: 4 | 5 BACK | 6"}, details.OrderBy(Function(d) d).ToArray())
         Finally
             Jobs12_ToDoTests.CloseViewers()
             CloseMainWindow()
