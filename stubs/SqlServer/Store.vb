@@ -2726,10 +2726,12 @@ Public Class SqlStore
             Case "NAME_PR_REZ"
                 ' The names the client card gives the codes (FrmRESIDENT.2.vb).
                 Return If(Normal(Cell(r, "PR_REZ")) = "R", "Резидент", If(Normal(Cell(r, "PR_REZ")) = "N", CObj("Нерезидент"), DBNull.Value))
-            Case "PRIZ_138_TEXT"
+            Case "PRIZ_138_TEXT", "ACT", "PS_TYPE"
                 ' The instruction a document's card identifies it by (PRIZ_138), named as the cards' list names it
-                ' (VK.FillInstructionIdentification): 2 «181-И», 1 «138-И», 0 «117-И» (a PD's: «258-П»).
+                ' (VK.FillInstructionIdentification): 2 «181-И», 1 «138-И», 0 «117-И» (a PD's: «258-П»); a UK's act (ACT) so
+                ' too, its kind of document (PS_TYPE) as the UK list names it (FrmMDI_UK.3.vb:437): 2 «УК», else «ПС».
                 Dim form = Normal(Cell(r, "PRIZ_138"))
+                If {"0", "1", "2"}.Contains(form) AndAlso column.ToUpperInvariant() = "PS_TYPE" Then Return If(form = "2", "УК", "ПС")
                 If {"0", "1", "2"}.Contains(form) Then Return {If(r.ContainsKey("PD_ID"), "258-П", "117-И"), "138-И", "181-И"}(CInt(form))
             Case "N_PS_N_DOG_D_DOG"
                 ' A currency operation's UK number, else the number and date of the contract it names (N_DOG, D_DOG): «номер / дата».

@@ -20,13 +20,18 @@ Public Class Jobs06_UkPsTests
     <Fact>
     Public Sub BrowseRegisteredContracts_ListsTheCurrentClientsUK() ' 6.1
         Using jobs As New DocumentJobs(db)
+            Dim b = Registered(jobs, jobs.ResidentID, "24020002/1481/0000/2/1", "1")
             Dim a = Registered(jobs, jobs.ResidentID, "24020001/1481/0000/1/1")
-            Dim b = Registered(jobs, jobs.ResidentID, "24020002/1481/0000/2/1")
 
             Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
 
-            Assert.Equal({a, b}, Listed(frm))
+            Assert.Equal({b, a}, Listed(frm))
             Assert.Contains(MDI.CurrentID.PS_ID, {a, b})
+            ' «Тип документа» and «Нормативный правовой акт Банка России»: the 181-И UK and the 138-И passport.
+            Dim shown = Function(ps As Integer) String.Join(" | ", {"PS_TYPE", "ACT"}.Select(Function(k) CStr(CType(frm.Table, DataGridView).Rows.Cast(Of DataGridViewRow).
+                Single(Function(r) CInt(r.Cells("PS_ID").Value) = ps).Cells(k).FormattedValue).Trim()))
+            Assert.Equal("УК | 181-И", shown(a))
+            Assert.Equal("ПС | 138-И", shown(b))
         End Using
     End Sub
 
