@@ -2794,6 +2794,12 @@ Public Class SqlStore
         ' in the contract's currency), as the UK row answers them.
         Dim uk = If(TypeOf Cell(r, "PS_ID") Is DBNull OrElse Not tables.ContainsKey("PS"), Nothing,
                     tables("PS").Rows.FirstOrDefault(Function(x) Normal(Cell(x, "PS_ID")) = Normal(Cell(r, "PS_ID"))))
+        ' A contract's row (its DOG_ID, no PS_ID of its own) answers so the contract's latest UK (the last of its DOG_ID), with
+        ' the UK's closing date (D_CLOSE).
+        If Not r.ContainsKey("PS_ID") AndAlso Not TypeOf Cell(r, "DOG_ID") Is DBNull AndAlso tables.ContainsKey("PS") Then
+            uk = tables("PS").Rows.LastOrDefault(Function(x) Normal(Cell(x, "DOG_ID")) = Normal(Cell(r, "DOG_ID")))
+            If uk IsNot Nothing AndAlso column.ToUpperInvariant() = "D_CLOSE" Then Return Cell(uk, column)
+        End If
         If uk IsNot Nothing AndAlso uk IsNot r Then
             If UkColumns.Contains(column.ToUpperInvariant()) Then Return Cell(uk, column)
             If TypeOf Cell(r, "DOG_ID") Is DBNull AndAlso Not (column.ToUpperInvariant() = "SUMK" AndAlso r.ContainsKey(column)) AndAlso (ContractColumns.Contains(column.ToUpperInvariant()) OrElse {"DOG_ID", "DOG_NPP"}.Contains(column.ToUpperInvariant())) Then Return Value(uk, column)

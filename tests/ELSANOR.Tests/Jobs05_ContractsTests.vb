@@ -15,15 +15,33 @@ Public Class Jobs05_ContractsTests
     <Fact>
     Public Sub BrowseContracts_ListsTheCurrentClientsContracts() ' 5.1
         Using jobs As New DocumentJobs(db)
-            Dim a = jobs.AddContract("К-1")
-            Dim b = jobs.AddContract("К-2")
+            ' К-1 with a UK on it, taken off the register (FrmUK_Close).
+            Dim ps = jobs.RegisterUK()
+            Dim uks = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+            uks.Table.CurrentCell = uks.Table.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PS_ID").Value) = ps).Cells("PS_ID")
+            jobs.Driving(Of FrmUK_Close)(Sub() uks.Deregistration(),
+                Sub(f)
+                    f.cmbO_CLOSE.SelectedIndex = f.cmbO_CLOSE.FindStringExact("6.1.2")
+                    f.tbD_CLOSE.Text = Common.gBaseDate.ToString("dd.MM.yyyy")
+                    Jobs06_UkMoreTests.OnCard(f, Sub() DocumentJobs.Handler(f, "btnUK_Close_Click", f, EventArgs.Empty))
+                End Sub)
+            Dim uk = jobs.Rows("PS_SELECT_BY_ID", "@PS_ID", ps).Rows(0)
+            Assert.False(IsDBNull(uk("D_CLOSE")), String.Join(" | ", jobs.Messages))
+            Dim a = jobs.AddContract("К-2")
+            Dim b = jobs.AddContract("К-3")
 
             Dim frm = jobs.Open(Of FrmMDI_DOGOVOR)(MDI.MDIForm.Dogovor)
 
-            Assert.Equal({a, b}, Listed(frm.Table))
-            Assert.Contains(MDI.CurrentID.DOG_ID, {a, b})
-            ' Each names its counterparty.
+            Dim c = Listed(frm.Table).Single(Function(x) x <> a AndAlso x <> b)
+            Assert.Equal({c, a, b}, Listed(frm.Table))
+            Assert.Contains(MDI.CurrentID.DOG_ID, {a, b, c})
+            ' Each names its counterparty; К-1 its UK's number, date and date taken off the register, the others none.
             Assert.All(CType(frm.Table, DataGridView).Rows.Cast(Of DataGridViewRow), Sub(r) Assert.Equal("Lieferant GmbH", r.Cells("IN_PART_NAMEP").FormattedValue))
+            Dim shown = Function(r As DataGridViewRow) String.Join(" | ", {"LAST_N_PS", "LAST_D_PS", "LAST_D_CLOSE"}.Select(Function(k) CStr(r.Cells(k).FormattedValue).Trim()))
+            Dim rows = CType(frm.Table, DataGridView).Rows.Cast(Of DataGridViewRow).ToDictionary(Function(r) CInt(r.Cells("DOG_ID").Value))
+            Assert.Equal(CStr(uk("N_PS")).Trim() & " | " & CDate(uk("D_PS")).ToString("dd.MM.yyyy") & " | " & Common.gBaseDate.ToString("dd.MM.yyyy"), shown(rows(c)))
+            Assert.Equal(" |  | ", shown(rows(a)))
+            Assert.Equal(" |  | ", shown(rows(b)))
         End Using
     End Sub
 
