@@ -327,8 +327,9 @@ Public Class SqlStore
                     rs.Columns.AddRange(cols)
                     For Each r In rows
                         ' (A result column given as NAME='text' answers that text on every row: the norm a 173-FZ warning names.)
+                        ' (NAME=COLUMN the row's COLUMN, kept or joined: an SVO certificate's N_PS its N_PS_N_DOG_D_DOG.)
                         rs.Rows.Add(cols.Select(Function(c) If(mark IsNot Nothing AndAlso c = "MARK", mark, If(info.Aliases.ContainsKey(c) AndAlso info.Aliases(c).StartsWith("'"), CObj(info.Aliases(c).Trim("'"c)),
-                                                            If(Not TypeOf Cell(r, c) Is DBNull, Cell(r, c), If(info.Aliases.ContainsKey(c), Cell(r, info.Aliases(c)), Computed(c, r)))))).ToArray())
+                                                            If(Not TypeOf Cell(r, c) Is DBNull, Cell(r, c), If(info.Aliases.ContainsKey(c), Value(r, info.Aliases(c)), Computed(c, r)))))).ToArray())
                     Next
                     res.Sets.Add(rs)
                     current = rows.FirstOrDefault()

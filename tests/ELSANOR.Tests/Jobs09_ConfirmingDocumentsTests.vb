@@ -18,14 +18,44 @@ Public Class Jobs09_ConfirmingDocumentsTests
             Dim ps = jobs.RegisterUK()
             Dim a = jobs.AddDocument(ps, "ГТД-1", "10")
             Dim b = jobs.AddDocument(ps, "ГТД-2", "20")
-
+            ' A third on a contract without a UK, entered in the register's card («Добавить»), the contract chosen from its list.
+            Dim dog = jobs.AddContract("К-47")
             Dim frm = jobs.Open(Of FrmMDI_PD)(MDI.MDIForm.PD)
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmDogovorSelection)(
+                    Sub(f)
+                        f.gridDogovor.CurrentCell = f.gridDogovor.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("DOG_ID").Value) = dog).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+                        DocumentJobs.Handler(f, "btnSelect_Click", f, EventArgs.Empty)
+                    End Sub)
+                answers.Answer(Of FrmPDD)(
+                    Sub(d)
+                        d.cmbPRIZ_138.SelectedIndex = 2
+                        DocumentJobs.Handler(d, "btnFindDogovor_Click", d, EventArgs.Empty)
+                        d.tbD_DOC.Text = "01.05.2024"
+                        d.tbN_GTD.Text = "ГТД-47"
+                        d.cmbKODD.SelectedIndex = d.cmbKODD.FindString("02_3")
+                        d.cmbPRIZ_POST.SelectedIndex = 0
+                        d.cmbKODS.SelectedIndex = d.cmbKODS.FindString("276")
+                        d.cmbVALP.SelectedIndex = d.cmbVALP.FindStringExact("840")
+                        d.tbSUMP.Text = "30"
+                        d.cmbVALK.SelectedIndex = d.cmbVALK.FindStringExact("840")
+                        d.tbSUMK.Text = "30"
+                        d.cmdAdd.PerformClick()
+                    End Sub)
+                frm.Add()
+                Assert.True(answers.Texts.Any(Function(t) t.Contains("Подтверждающий документ добавлен.")), String.Join(" | ", answers.Texts))
+            End Using
+            Dim third = jobs.Rows("SPR_CONFIRM_SELECT_PD_181I", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Max(Function(r) CInt(r("PD_ID")))
 
-            Assert.Equal({a, b}, Listed(frm.Table, "PD_ID"))
-            Assert.Contains(MDI.CurrentID.PD_ID, {a, b})
-            ' Each with its UK's number (N_PS by PS_ID).
+            frm = jobs.Open(Of FrmMDI_PD)(MDI.MDIForm.PD)
+
+            Assert.Equal({a, b, third}, Listed(frm.Table, "PD_ID"))
+            Assert.Contains(MDI.CurrentID.PD_ID, {a, b, third})
+            ' Each with its UK's number (N_PS by PS_ID) and its contract's number and date (the UK's К-1; the third's К-47).
             Dim nPS = CStr(jobs.Rows("UK_SELECT", "@PS_ID", ps).Rows(0)("N_PS")).Trim()
-            Assert.All(CType(frm.Table, DataGridView).Rows.Cast(Of DataGridViewRow), Sub(r) Assert.Equal(nPS, r.Cells("N_PS").Value.ToString().Trim()))
+            Assert.Equal({nPS & " | К-1 | 10.01.2024", nPS & " | К-1 | 10.01.2024", " | К-47 | 10.01.2024"},
+                         CType(frm.Table, DataGridView).Rows.Cast(Of DataGridViewRow).OrderBy(Function(r) CInt(r.Cells("PD_ID").Value)).
+                             Select(Function(r) String.Join(" | ", {"N_PS", "N_KONTR", "D_KONTR"}.Select(Function(k) String.Format("{0:dd.MM.yyyy}", r.Cells(k).Value).Trim()))))
             Assert.All(CType(frm.Table, DataGridView).Rows.Cast(Of DataGridViewRow), Sub(r) Assert.Equal("181-И", String.Format("{0}", r.Cells("PRIZ_138_TEXT").Value))) ' the card's instruction
         End Using
     End Sub
