@@ -452,13 +452,10 @@ Public Class SqlStore
                 End If
             End If
             If (name = "U4512_LIST_ECVT" OrElse name = "U4512_LIST_ECKR") AndAlso res.Sets.Count > 0 Then CopyExtensions(res.Sets(0))
-            ' A 173-FZ warning's expected date (D_OZHID) is its UK's end of obligations (D_END, its contract's), D_OZHID_WORK the
-            ' working day after it.
+            ' A 173-FZ warning's D_OZHID_WORK is the working day after its expected date (D_OZHID=D_END in procedures.tsv).
             If name.StartsWith("CRP_WARNING_173_19_1_") AndAlso selected IsNot Nothing Then
-                For i = 0 To selected.Count - 1
-                    Dim ending = Value(selected(i), "D_END")
-                    res.Sets(0).Rows(i)(res.Sets(0).Columns.IndexOf("D_OZHID")) = ending
-                    res.Sets(0).Rows(i)(res.Sets(0).Columns.IndexOf("D_OZHID_WORK")) = If(TypeOf ending Is Date, CObj(AddWorkDays(CDate(ending).Date, 1)), ending)
+                For Each row In res.Sets(0).Rows.Where(Function(x) TypeOf x(res.Sets(0).Columns.IndexOf("D_OZHID")) Is Date)
+                    row(res.Sets(0).Columns.IndexOf("D_OZHID_WORK")) = AddWorkDays(CDate(row(res.Sets(0).Columns.IndexOf("D_OZHID"))).Date, 1)
                 Next
             End If
             If name.EndsWith("_DETAILS_SELECT_WITH_KVIT_FNS") AndAlso res.Sets.Count > 0 Then MessagesWithArchive(name, res.Sets(0), passed)
