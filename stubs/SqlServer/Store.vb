@@ -2592,6 +2592,8 @@ Public Class SqlStore
             Dim list = take("TYPE")
             If list = "1" OrElse list = "2" Then rules.Add(Function(r) Normal(Cell(r, If(list = "1", "KODOP_FOR_KONTRAKT", "KODOP_FOR_KREDIT"))) <> "0")
         End If
+        ' DOGOVOR_SELECT_LIST_PS lists a contract's UK; @DOG_NPP 0 (CountPS_For_DOGOVOR) asks for the contract as a whole.
+        If name = "DOGOVOR_SELECT_LIST_PS" AndAlso passed.ContainsKey("DOG_NPP") AndAlso Normal(passed("DOG_NPP")) = "0" Then passed.Remove("DOG_NPP")
         ' A contract list passed a UK (@PS_ID: DOGOVOR_SELECT_BY_PS_ID, the payment card's contract; _LIST_KVALK, its currencies;
         ' _LAST_NPP, the register's «текущий УК») keeps the contract that UK is registered on (its DOG_ID).
         If name.StartsWith("DOGOVOR_SELECT") Then
