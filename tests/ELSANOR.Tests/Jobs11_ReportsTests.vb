@@ -216,6 +216,19 @@ Public Class Jobs11_ReportsTests
         Assert.Contains("10702030/020224/0000777", text)
         Assert.Contains("ООО «Поставщик»", text) ' the client and UK joined (NAMER, N_PS)
         Assert.Contains("24020777/1000/0000/1/1", text)
+        ' Two clients, each with a contract and its UK, a PD under the UK and one on the contract under no UK: the client and
+        ' its «Номер УК» chosen, the report lists that UK's PD only.
+        Dim pds As New List(Of String)
+        For Each made In New Integer()() {ClientWithUK("ООО «Поставщик УК 1»", "К-1123-1", "24020721/1481/0000/1/1"), ClientWithUK("ООО «Поставщик УК 2»", "К-1123-2", "24020722/1481/0000/1/1")}
+            For Each ps In {CObj(made(3)), DBNull.Value}
+                pds.Add("10702030/020224/001123" & pds.Count)
+                Saved("SPR_CONFIRM_INSERT", "@RESIDENT_ID", made(0), "@PS_ID", ps, "@DOG_ID", made(1), "@DOG_NPP", made(2), "@SPR_ID", 1, "@NPP", 1, "@KODD", "01_3", "@DIRECTION", 1,
+                      "@D_PRED", #2/5/2024#, "@D_DOC", #2/2/2024#, "@N_GTD", pds.Last(), "@SUMP", 100D, "@VALP", "840", "@SUMK", 100D, "@UID", BCCAS.Current.User.UID, "@RC", 0)
+            Next
+            Dim chosen As New FrmOTCHET_CONFIRM_DOC()
+            text = Run(chosen, Sub() ChooseUK(chosen, made(0), made(3)), "btnPrint_Click")
+            Assert.Equal({pds(pds.Count - 2)}, pds.Where(Function(n) text.Contains(n)))
+        Next
     End Sub
 
     ' 11.18 List of registered contracts: the report is given the selection and the totals.
@@ -252,6 +265,20 @@ Public Class Jobs11_ReportsTests
         Assert.Contains("26020311/1481/0000/1/1", text)
         Assert.Contains("пункт 31.1", text)
         Assert.DoesNotContain("06.03.2026", text)
+        ' Two clients, each with a contract and its UK, a violation of the UK and one of the client under no UK: the client and
+        ' its «Номер УК» chosen, the report lists that UK's violation only.
+        For Each made In New Integer()() {ClientWithUK("ООО «Нарушитель УК 1»", "К-1131-1", "26020331/1481/0000/1/1"), ClientWithUK("ООО «Нарушитель УК 2»", "К-1131-2", "26020332/1481/0000/1/1")}
+            Dim ids = {CObj(made(3)), DBNull.Value}.Select(Function(ps) Saved("VIOLATIONS_INSERT", "@UID", BCCAS.Current.User.UID, "@YEAR", "2026", "@MONTH", "04", "@DECADE", 1, "@RESIDENT_ID", made(0),
+                "@VIOLATION_ID_ORIGINAL", 0, "@VIOLATION_TYPE", norm, "@DATE_VIOLATION", #4/7/2026#, "@DATE_DEF_VIOLATION", Date.Today, "@KOD_VAL", "840", "@SUM_VIOLATION", 100D,
+                "@SPR_TYPE", If(ps Is DBNull.Value, ps, "PS"), "@PS_ID", ps, "@VIOLATION_ID", 0, "@VIOLATION_NPP", 0, "@RC", 0)("VIOLATION_ID")).Select(Function(id) CInt(id)).ToList()
+            Dim chosen As New FrmOTCHET_VIOLATIONS()
+            Run(chosen, Sub()
+                            Field(Of ComboBox)(chosen, "cmbYear").SelectedItem = "2026"
+                            Field(Of ComboBox)(chosen, "cmbMonth").SelectedIndex = 4
+                            ChooseUK(chosen, made(0), made(3))
+                        End Sub, "btnPrint_Click")
+            Assert.Equal({ids(0)}, Reported("OTCHET_VIOLATIONS").Select(Function(r) CInt(r("VIOLATION_ID"))))
+        Next
     End Sub
 
     ' A client the selection forms list on Load (the contract kinds they list are the seeded ones).
@@ -523,6 +550,41 @@ Public Class Jobs11_ReportsTests
         Dim form As New FrmOTСHET_OPLATA_2()
         Dim text = Run(form, Sub() Assert.True(form.BtnSort.Visible), "btnPrint_Click")
         Assert.Contains("OTCHET_OPLATA_2", text)
+        ' Two clients, each with a contract and its UK, a payment (as its card FrmOplataD saves it) under the UK and one on the
+        ' contract under no UK: the client and its «Номер УК» chosen, the report lists that UK's payment only.
+        For Each made In New Integer()() {ClientWithUK("ООО «Плательщик УК 1»", "К-1120-1", "26020121/1481/0000/1/1"), ClientWithUK("ООО «Плательщик УК 2»", "К-1120-2", "26020122/1481/0000/1/1")}
+            For Each ps In {CObj(made(3)), DBNull.Value}
+                Insert("OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", made(0), "@PS_ID", ps, "@DOG_ID", made(1), "@DOG_NPP", made(2), "@NPP", 1, "@DIRECTION", 1, "@KODOP", "11100",
+                       "@VALP", "840", "@SUMP", 70D, "@D_PLAT", #3/6/2024#, "@D_REFER", #3/6/2024#, "@N_REFER", "REF-" & made(3) & If(ps Is DBNull.Value, "-0", "-1"), "@PRIZ_138", "2")
+            Next
+            Dim chosen As New FrmOTСHET_OPLATA_2()
+            Run(chosen, Sub() ChooseUK(chosen, made(0), made(3)), "btnPrint_Click")
+            Assert.Equal(CStr(made(3)), FrmOTCHET_OPLATA.PS_IDForRep)
+            Assert.Equal({"REF-" & made(3) & "-1"}, Reported("OTCHET_OPLATA_2").Select(Function(r) CStr(r("N_REFER"))))
+        Next
+    End Sub
+
+    ' A client with a contract (as its card FrmDOGOVOR_Contract saves it) and the UK registered on it (as the UK card
+    ' FrmUK_Contract saves it): the client's RESIDENT_ID, the contract's DOG_ID and DOG_NPP, the UK's PS_ID.
+    Private Function ClientWithUK(name As String, nKontr As String, nPS As String) As Integer()
+        Dim client = SavedClient(name)
+        Dim contract = Saved("DOGOVOR_INSERT", "@RESIDENT_ID", client, "@VID_KONTR", "1", "@PARTNER_ID", Partner(client, "Buyer Ltd"), "@N_KONTR", nKontr,
+                             "@D_KONTR", #1/10/2024#, "@KVALK", "840", "@SUMK", 1000D, "@D_END", #12/31/2025#, "@UID", BCCAS.Current.User.UID,
+                             "@DOG_ID_ORIGINAL", 0, "@DOG_ID", 0, "@DOG_NPP", 0, "@RC", 0)
+        Return {client, CInt(contract("DOG_ID")), CInt(contract("DOG_NPP")), Insert("UK_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@NAMEB_OFORM", "АО «Банк»", "@D_PS", #2/1/2024#,
+                "@N_PS", nPS, "@NAMER", name, "@DOG_ID", contract("DOG_ID"), "@DOG_NPP", contract("DOG_NPP"))}
+    End Function
+
+    ' The client chosen in a report form's lists, then its UK (PS_ID) in «Номер УК»: the form selects the UK's contract
+    ' and lists that contract's UK, the UK chosen again.
+    Private Shared Sub ChooseUK(form As Form, client As Integer, ps As Integer)
+        ChooseClient(form, client)
+        Dim rows = DirectCast(form.GetType().GetField("DS_PS", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form), DataSet).Tables(0).Rows.Cast(Of DataRow).ToList()
+        Dim list = Field(Of ComboBox)(form, "cmbPS")
+        Dim nPS = CStr(rows.Single(Function(r) CInt(r("PS_ID")) = ps)("N_PS")).Trim()
+        list.SelectedIndex = list.FindStringExact(nPS)
+        Assert.Equal(nPS, list.Text)
+        Assert.NotEqual(0, Field(Of ComboBox)(form, "cmbDOGOVOR").SelectedIndex)
     End Sub
 
     ' 11.33 and 11.35 Settlement saldo by contracts, principal debt by credit agreements: a contract and a credit agreement
