@@ -2837,9 +2837,9 @@ Public Class SqlStore
         ' in the contract's currency), as the UK row answers them.
         Dim uk = If(TypeOf Cell(r, "PS_ID") Is DBNull OrElse Not tables.ContainsKey("PS"), Nothing,
                     tables("PS").Rows.FirstOrDefault(Function(x) Normal(Cell(x, "PS_ID")) = Normal(Cell(r, "PS_ID"))))
-        ' A contract's row (its DOG_ID, no PS_ID of its own) answers so the contract's latest UK (the last of its DOG_ID), with
-        ' the UK's closing date (D_CLOSE).
-        If Not r.ContainsKey("PS_ID") AndAlso Not TypeOf Cell(r, "DOG_ID") Is DBNull AndAlso tables.ContainsKey("PS") Then
+        ' A contract's row (a version of DOGOVOR) answers so the contract's latest UK (the last of its DOG_ID), with the UK's
+        ' closing date (D_CLOSE); a record kept without a UK under a contract (a payment's, a PD's) answers none.
+        If tables.ContainsKey("PS") AndAlso tables.ContainsKey("DOGOVOR") AndAlso tables("DOGOVOR").Rows.Contains(r) Then
             uk = tables("PS").Rows.LastOrDefault(Function(x) Normal(Cell(x, "DOG_ID")) = Normal(Cell(r, "DOG_ID")))
             If uk IsNot Nothing AndAlso column.ToUpperInvariant() = "D_CLOSE" Then Return Cell(uk, column)
         End If

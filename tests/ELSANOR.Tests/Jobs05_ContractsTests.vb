@@ -61,15 +61,38 @@ Public Class Jobs05_ContractsTests
     <Fact>
     Public Sub ContractHistory_ShowsTheAddendaOfTheCurrentContract() ' 5.8
         Using jobs As New DocumentJobs(db)
-            Dim a = jobs.AddContract("К-1")
+            ' К-1 with a UK on it (registered in the UK card), taken off the register (FrmUK_Close), and an addendum to К-1.
+            Dim ps = jobs.RegisterUK()
+            Dim uks = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+            jobs.Driving(Of FrmUK_Close)(Sub() uks.Deregistration(),
+                Sub(f)
+                    f.cmbO_CLOSE.SelectedIndex = f.cmbO_CLOSE.FindStringExact("6.1.2")
+                    f.tbD_CLOSE.Text = Common.gBaseDate.ToString("dd.MM.yyyy")
+                    Jobs06_UkMoreTests.OnCard(f, Sub() DocumentJobs.Handler(f, "btnUK_Close_Click", f, EventArgs.Empty))
+                End Sub)
+            Dim uk = jobs.Rows("PS_SELECT_BY_ID", "@PS_ID", ps).Rows(0)
             Dim frm = jobs.Open(Of FrmMDI_DOGOVOR)(MDI.MDIForm.Dogovor)
+            Using answers = New ModalAnswers().Answer(Of FrmDOGOVOR_Contract)(
+                Sub(d)
+                    d.tbN_DOPSOGL.Text = "1"
+                    d.tbD_DOPSOGL.Text = "01.03.2024"
+                    d.btnSave.PerformClick()
+                End Sub)
+                frm.AddNPP()
+                Assert.True(answers.Texts.Count = 1 AndAlso answers.Texts(0).Contains("Дополнительное соглашение к контракту добавлено."), String.Join(" | ", answers.Texts))
+            End Using
+            frm = jobs.Open(Of FrmMDI_DOGOVOR)(MDI.MDIForm.Dogovor)
 
             If Not frm.SplitContainerDogovor.Panel2Collapsed Then DocumentJobs.Handler(frm, "DogovorHistory")
             Assert.Equal(0, CType(frm.GridNPP, DataGridView).Rows.Count)
             DocumentJobs.Handler(frm, "DogovorHistory")
 
             Assert.False(frm.SplitContainerDogovor.Panel2Collapsed)
-            Assert.Equal({1}, CType(frm.GridNPP, DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("DOG_NPP").Value)).ToArray())
+            Assert.Equal({1, 2}, CType(frm.GridNPP, DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("DOG_NPP").Value)).OrderBy(Function(x) x).ToArray())
+            ' Each version names the contract's UK: «Номер УК», «Дата УК», «Дата снятия с учёта УК».
+            Assert.All(CType(frm.GridNPP, DataGridView).Rows.Cast(Of DataGridViewRow),
+                       Sub(r) Assert.Equal(CStr(uk("N_PS")).Trim() & " | " & CDate(uk("D_PS")).ToString("dd.MM.yyyy") & " | " & Common.gBaseDate.ToString("dd.MM.yyyy"),
+                                           String.Join(" | ", {"N_PS", "D_PS", "D_CLOSE"}.Select(Function(k) String.Format("{0:dd.MM.yyyy}", r.Cells(k).Value).Trim()))))
 
             DocumentJobs.Handler(frm, "DogovorHistory")
             Assert.True(frm.SplitContainerDogovor.Panel2Collapsed)
