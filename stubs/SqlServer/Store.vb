@@ -536,6 +536,13 @@ Public Class SqlStore
             Case "KOL_DAY"
                 Dim d = Cell(r, "D_END")
                 Return If(TypeOf d Is Date, CInt((DirectCast(d, Date).Date - Today).TotalDays), 0)
+            Case "D_END_SAN_PERIOD", "DAYS_BEFORE"
+                ' A 173-FZ warning's «предполагаемая дата выявления нарушения»: 34 working days after the month of its expected
+                ' date (D_OZHID, the UK's D_END); DAYS_BEFORE the days from today to it.
+                Dim d = Value(r, "D_END")
+                If Not TypeOf d Is Date Then Return DBNull.Value
+                Dim found = AddWorkDays(New Date(DirectCast(d, Date).Year, DirectCast(d, Date).Month, 1).AddMonths(1).AddDays(-1), 34)
+                Return If(column.ToUpperInvariant() = "DAYS_BEFORE", CObj(CInt((found - Today).TotalDays)), found)
             Case "PR_SELECT"
                 ' A UK the user marked for a report (its PS_ID kept in TUNER_REPORTS), 0 for the others.
                 Dim marks As Table = Nothing
@@ -2612,9 +2619,17 @@ Public Class SqlStore
             Dim document = Function(r As Dictionary(Of String, Object)) Normal(Cell(r, "BANK_ID")) & "|" & String.Join("|", same.Select(Function(c) Normal(Cell(r, c))))
             rules.Add(Function(r) has(r, "N_GTD") AndAlso all.Any(Function(x) x IsNot r AndAlso document(x) = document(r) AndAlso (Not apart OrElse Normal(Cell(x, "PS_ID")) <> Normal(Cell(r, "PS_ID")))))
         End If
-        ' The 173-FZ warnings of art. 19 part 1 para. 2 (advances for imports) are of contracts' UK, para. 3 (a loan's
-        ' principal, _OSN, and interest, _PROC) of credit agreements'.
-        If name = "CRP_WARNING_173_19_1_2" OrElse name.StartsWith("CRP_WARNING_173_19_1_3") Then rules.Add(Function(r) Normal(Value(r, "IS_CONTRACT")) = If(name.EndsWith("_2"), "1", "0"))
+        ' The 173-FZ warnings of art. 19 part 1 para. 1 (receipts) and 2 (advances for imports) are of contracts' UK, para. 3
+        ' (a loan's principal, _OSN, and interest, _PROC) of credit agreements'.
+        If name.StartsWith("CRP_WARNING_173_19_1_") Then
+            rules.Add(Function(r) Normal(Value(r, "IS_CONTRACT")) = If(name.StartsWith("CRP_WARNING_173_19_1_3"), "0", "1"))
+            ' Their day filters: @DAYS_BEFORE_D_OZHID N the UK whose expected date (D_OZHID, the UK's D_END) is at most N days
+            ' from today (0: reached); @PR_NOT_SHOW_END_SAN_PERIOD 1 not those whose D_END_SAN_PERIOD has come (@DAYS_BEFORE_S..
+            ' @DAYS_BEFORE_PO: the ranges below).
+            Dim most = take("DAYS_BEFORE_D_OZHID")
+            If most IsNot Nothing Then rules.Add(Function(r) TypeOf Value(r, "D_END") Is Date AndAlso CDate(Value(r, "D_END")).Date <= Today.AddDays(CInt(most)))
+            If take("PR_NOT_SHOW_END_SAN_PERIOD") = "1" Then rules.Add(Function(r) TypeOf Value(r, "D_END_SAN_PERIOD") Is Date AndAlso CDate(Value(r, "D_END_SAN_PERIOD")) > Today)
+        End If
         If name = "UK_SELECT_181" Then
             Dim kind = take("TYPE")
             If kind IsNot Nothing AndAlso kind <> "0" Then rules.Add(Function(r) Normal(Value(r, "IS_CONTRACT")) = If(kind = "2", "0", "1"))
@@ -2637,10 +2652,10 @@ Public Class SqlStore
             Next
         End If
         ' The ranges X_BEG..X_END and X_S..X_PO and the lists X_LIST, also of the mass windows' lists: PS_SELECT_FOR_CLOSE's UK
-        ' numbers @N_PS_S..@N_PS_PO (16.3), PD_SELECT_FOR_SET_*'s PD dates @D_DOC_BEG..@D_DOC_END (16.6). A text bound is its
-        ' value's start (a UK number's first eight digits).
+        ' numbers @N_PS_S..@N_PS_PO (16.3), PD_SELECT_FOR_SET_*'s PD dates @D_DOC_BEG..@D_DOC_END (16.6), the 173-FZ warnings'
+        ' @DAYS_BEFORE_S..@DAYS_BEFORE_PO. A text bound is its value's start (a UK number's first eight digits).
         If name.StartsWith("OPLATA_SELECT") OrElse name.StartsWith("FIND_") OrElse CheckReports.Contains(name) OrElse (name.StartsWith("UVED_") AndAlso name.EndsWith("_LOG_SELECT")) OrElse name = "SPR_SELECT_BY_RESIDENT_ID" OrElse
-           name.StartsWith("PS_SELECT_FOR_") OrElse name.StartsWith("PD_SELECT_FOR_") Then
+           name.StartsWith("PS_SELECT_FOR_") OrElse name.StartsWith("PD_SELECT_FOR_") OrElse name.StartsWith("CRP_WARNING_173_19_1_") Then
             For Each k In passed.Keys.Where(Function(x) x.EndsWith("_BEG") OrElse x.EndsWith("_END") OrElse x.EndsWith("_LIST") OrElse x.EndsWith("_S") OrElse x.EndsWith("_PO")).ToList()
                 Dim bound = passed(k), column = k.Substring(0, k.LastIndexOf("_"c))
                 passed.Remove(k)
@@ -2651,7 +2666,7 @@ Public Class SqlStore
                 Else
                     Dim upper = k.EndsWith("_END") OrElse k.EndsWith("_PO")
                     rules.Add(Function(r)
-                                  Dim v = If(CheckReports.Contains(name) OrElse name.StartsWith("FIND_"), Value(r, column), Cell(r, column))
+                                  Dim v = If(CheckReports.Contains(name) OrElse name.StartsWith("FIND_") OrElse name.StartsWith("CRP_WARNING_173_19_1_"), Value(r, column), Cell(r, column))
                                   If TypeOf v Is DBNull Then Return False
                                   Dim c = If(TypeOf bound Is Date OrElse TypeOf v Is Date, TdsType.ToDate(v).Date.CompareTo(TdsType.ToDate(bound).Date),
                                              If(Decimal.TryParse(TdsType.ToText(v), NumberStyles.Float, CultureInfo.InvariantCulture, Nothing), Amount(v).CompareTo(Amount(bound)), String.CompareOrdinal(Left(Normal(v), Normal(bound).Length), Normal(bound))))

@@ -118,7 +118,12 @@ Public Class Jobs12_MoreTests
     ' the same UK, not those of a client outside it. Each row's «Ожидаемый срок» is its contract's end (the next column the
     ' working day after it), and «Подробности» on a row of each norm shows, by graph, that UK's payments and PD dated up
     ' to it: expected receipts the goods shipped, expected repayments the sums paid out, credited or returned the sums
-    ' received, received the goods received; a payment after the date is left out.
+    ' received, received the goods received; a payment after the date is left out. Item 1 lists contracts' UK only. Each row
+    ' shows «Предполагаемая дата выявления нарушения», 34 working days after the month of its expected date, and the days to
+    ' it; «Осталось дней до наступления ожидаемого срока не более» 0 keeps the UK whose date has come, 30 also those due
+    ' within 30 days, with «Не показывать нарушения, по которым предполагаемая дата выявления нарушения уже наступила» not
+    ' those whose date of finding has come; «Количество дней до предполагаемой даты выявления нарушения от ... до» the UK
+    ' whose days to it are in that range.
     <Fact>
     Public Sub Warning173_ShowsTheClientsUkInTheReport()
         Dim tag = Guid.NewGuid().ToString("N").Substring(0, 6)
@@ -140,6 +145,16 @@ Public Class Jobs12_MoreTests
                  "@D_DOC", #4/1/2026#, "@SUMP", 300D, "@VALP", "840", "@VALK", "840", "@SUMK", 300D, "@PRIZ_138", "2", "@PRIZ_POST", sign, "@UID", BCCAS.Current.User.UID, "@PD_ID", 0, "@RC", 0)
         Next
         NewClientWithUk(name.Replace("Ожидание", "Вне группы"), "12020003/1481/0000/2/1")
+        ' Another client's contracts ending half a year ago, yesterday, in 20 days and in two years, each with its UK, as the
+        ' contract card and the UK card add them.
+        Dim terms = name.Replace("Ожидание", "Сроки"), termsClient = SavedClient(db.ConnectionString(), terms)
+        For Each t In {Tuple.Create("12020004/1481/0000/2/1", Date.Today.AddMonths(-6)), Tuple.Create("12020005/1481/0000/2/1", Date.Today.AddDays(-1)),
+                       Tuple.Create("12020006/1481/0000/2/1", Date.Today.AddDays(20)), Tuple.Create("12020007/1481/0000/2/1", Date.Today.AddYears(2))}
+            Dim c = Rows(db.ConnectionString(), "DOGOVOR_INSERT", "@RESIDENT_ID", termsClient, "@VID_KONTR", "2", "@N_KONTR", "К-" & t.Item1.Substring(0, 8), "@D_KONTR", Date.Today.AddYears(-1),
+                         "@KVALK", "840", "@SUMK", 1000D, "@D_END", t.Item2, "@UID", BCCAS.Current.User.UID, "@DOG_ID_ORIGINAL", 0, "@DOG_ID", 0, "@DOG_NPP", 0, "@RC", 0).Rows(0)
+            Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", termsClient, "@NAMEB_OFORM", "АО «Банк»", "@D_PS", Date.Today.AddYears(-1), "@N_PS", t.Item1,
+                   "@NAMER", terms, "@DOG_ID", c("DOG_ID"), "@DOG_NPP", c("DOG_NPP"))
+        Next
         ' The group of the client as the group editor (FrmEDIT_GROUP) saves it.
         Dim group = "Предупреждение " & name
         Dim groupId = Insert(db.ConnectionString(), "RESIDENTS_GROUP_INSERT", "@GROUP_ID", "@UID", BCCAS.Current.User.UID, "@GROUP_NAME", group,
@@ -147,7 +162,7 @@ Public Class Jobs12_MoreTests
         Rows(db.ConnectionString(), "RESIDENTS_GROUPS_INSERT", "@GROUP_ID", groupId, "@RESIDENT_ID", ids(0))
         Dim first As Object = Nothing, last As Object = Nothing
         Dim firstRows As List(Of String) = Nothing, lastRows As List(Of String) = Nothing, listed As List(Of String) = Nothing, byGroup As List(Of String) = Nothing
-        Dim details As New List(Of String)
+        Dim details As New List(Of String), finding As List(Of String) = Nothing, byDays As New List(Of String)
         Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), BCCAS.Application.ApplicationInfo.Code)
         IO.Directory.CreateDirectory(folder)
         Dim books = Function() IO.Directory.GetFiles(folder, "WARN_173_19_1_*.xlsx", IO.SearchOption.AllDirectories)
@@ -170,6 +185,8 @@ Public Class Jobs12_MoreTests
                     f.chk173_1_3_PROC.Checked = True
                     f.btnFilter.PerformClick()
                     listed = f.grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) If(r.Cells("N_PS").Value, "").ToString().Trim()).OrderBy(Function(x) x).ToList()
+                    finding = f.grid.Rows.Cast(Of DataGridViewRow).Where(Function(r) CStr(r.Cells("N_PS").Value).StartsWith("12020001")).
+                        Select(Function(r) r.Cells("D_END_SAN_PERIOD").FormattedValue.ToString() & " " & r.Cells("DAYS_BEFORE").FormattedValue.ToString()).Distinct().ToList()
                     For Each row In f.grid.Rows.Cast(Of DataGridViewRow)().ToList()
                         f.grid.CurrentCell = row.Cells("NAMER")
                         f.btnDetails.PerformClick()
@@ -183,17 +200,36 @@ Public Class Jobs12_MoreTests
                     f.cmbGroups.SelectedIndex = f.cmbGroups.FindStringExact(group)
                     f.btnFilter.PerformClick()
                     byGroup = f.grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) If(r.Cells("N_PS").Value, "").ToString().Trim()).OrderBy(Function(x) x).ToList()
+                    ' The other client's UK under each setting of the day filters, as the user sets them.
+                    f.cmbGroups.SelectedIndex = 0
+                    Jobs12_ToDoTests.PickResident(f.cmbResidents, terms)
+                    Dim shown = Sub(setting As String)
+                                    f.btnFilter.PerformClick()
+                                    byDays.Add(setting & ": " & String.Join(" ", f.grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("N_PS").Value).Substring(0, 8)).Distinct().OrderBy(Function(x) x)))
+                                End Sub
+                    f.rbDAYS_BEFORE_D_OZHID.Checked = True
+                    shown("0")
+                    f.mskDAYS_BEFORE_D_OZHID.Text = "30"
+                    shown("30")
+                    f.mskDAYS_BEFORE_D_OZHID.Text = "0"
+                    f.chkPR_END_SAN_PERIOD.Checked = True
+                    shown("0, not come")
+                    f.rbDays.Checked = True
+                    f.mskDays_S.Text = "1"
+                    f.mskDays_PO.Text = "200"
+                    shown("1-200")
                 End Sub)
                 Run(main, "mnuWarn_173_19_1_Click")
             End Using
             Assert.IsType(Of WARN_173_19_1_1)(first)
             Assert.Contains("12020001/1481/0000/2/1", firstRows)
-            Assert.Equal({"12020001/1481/0000/2/1", "12020001/1481/0000/2/1", "12020002/1481/0000/6/1", "12020002/1481/0000/6/1", "12020002/1481/0000/6/1"}, listed)
+            Assert.Equal({"12020001/1481/0000/2/1", "12020001/1481/0000/2/1", "12020002/1481/0000/6/1", "12020002/1481/0000/6/1"}, listed)
+            Assert.Equal({"17.02.2027 " & (#2/17/2027# - Date.Today).Days}, finding)
+            Assert.Equal({"0: 12020004 12020005", "30: 12020004 12020005 12020006", "0, not come: 12020005", "1-200: 12020005 12020006"}, byDays)
             Assert.IsType(Of WARN_173_19_1_3_PROC)(last)
             Assert.Equal({"12020002/1481/0000/6/1"}, lastRows)
             Assert.Equal(listed, byGroup)
             Assert.Equal({"пункт 1 12020001 31.12.2026 01.01.2027: 4 PD2 | 5 IN | 6",
-                          "пункт 1 12020002 30.06.2027 01.07.2027: 4 | 5 BACK | 6",
                           "пункт 2 12020001 31.12.2026 01.01.2027: 4 OUT | 5 PD3 | 6 IN | 7",
                           "пункт 3 (основной долг) 12020002 30.06.2027 01.07.2027: 4 LOAN | 5 BACK | 6",
                           "пункт 3 (процентные платежи) 12020002 30.06.2027 01.07.2027: 4 | 5 BACK | 6"}, details.OrderBy(Function(d) d).ToArray())
@@ -210,7 +246,7 @@ Public Class Jobs12_MoreTests
                 End Using
             End Function)
         written.ForEach(AddressOf IO.File.Delete)
-        Assert.Equal("12020001/1481/0000/2/1 12020002/1481/0000/6/1", numbers("WARN_173_19_1_1"))
+        Assert.Equal("12020001/1481/0000/2/1", numbers("WARN_173_19_1_1"))
         Assert.Equal("12020001/1481/0000/2/1", numbers("WARN_173_19_1_2"))
         Assert.Equal("12020002/1481/0000/6/1", numbers("WARN_173_19_1_3_OSN"))
         Assert.Equal("12020002/1481/0000/6/1", numbers("WARN_173_19_1_3_PROC"))
