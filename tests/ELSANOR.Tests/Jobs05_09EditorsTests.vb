@@ -109,27 +109,35 @@ Public Class Jobs05_09EditorsTests
     End Sub
 
     <Fact>
-    Public Sub EditContract_SavesTheChangedCard() ' 5.5
+    Public Sub EditContract_SavesTheChangedCard() ' 5.5; a contract without a UK lists none and takes a kind of its own
         Using jobs As New DocumentJobs(db)
             Dim a = Contract(jobs, Partner(jobs))
+            ' The bank's own kind of contract, as the card's «+» (FrmVID_KONTR_ADD) adds it.
+            Dim kind = CStr(jobs.Insert("VID_KONTR_INSERT", "@KOD", "@NAMEVID", "Договор поручения (5.5)", "@TYPE", 3))
             Dim frm = jobs.Open(Of FrmMDI_DOGOVOR)(MDI.MDIForm.Dogovor)
-            Dim shown As String = Nothing
-            Using answers = New ModalAnswers().Answer(Of FrmDOGOVOR_Contract)(
+            Dim shown As String = Nothing, ukListed As Integer = -1
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmDOGOVOR_Contract)(
                 Sub(d)
                     shown = d.tbSUMK.Text & " " & d.cmbKVALK.Text & " " & d.tbD_END.Text
+                    ukListed = CType(d.gridPS_DOG_ID.DataSource, DataSet).Tables("PS_DOG_ID").Rows.Count
                     d.tbSUMK.Text = "3000"
                     d.tbPRIM_PREDMET.Text = "Поставка станков"
+                    d.cmbKodContract.SelectedIndex = d.cmbKodContract.FindStringExact("Договор поручения (5.5)")
                     d.btnSave.PerformClick()
                 End Sub)
                 frm.Edit()
-                Assert.True(answers.Texts.Count = 1, String.Join(" | ", answers.Texts))
-                Assert.True(answers.Texts(0).Contains("Контракт изменён."), answers.Texts(0))
+                ' No UK is registered on it, so its kind may be other than 1, 2, 3, 4, 9 (the user confirms the change).
+                Assert.True(answers.Texts.Count = 2, String.Join(" | ", answers.Texts))
+                Assert.True(answers.Texts(0).Contains("Вид Контракта был изменён") AndAlso answers.Texts(1).Contains("Контракт изменён."), String.Join(" | ", answers.Texts))
             End Using
             Assert.Equal("1000 840 31.12.2025", shown)
+            Assert.Equal(0, ukListed)
             Dim row = Contracts(jobs).Single()
             Assert.Equal(a, CInt(row("DOG_ID")))
             Assert.Equal(3000D, CDec(row("SUMK")))
             Assert.Equal("Поставка станков", CStr(row("PRIM_PREDMET")))
+            Assert.Equal(kind, CStr(row("VID_KONTR")))
         End Using
     End Sub
 

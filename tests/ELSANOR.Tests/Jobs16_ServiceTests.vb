@@ -50,14 +50,28 @@ Public Class Jobs16_ServiceTests
         End Try
     End Sub
     ' 16.27 Distribution control: «Печать» in window mode opens a viewer per checked kind (all four by default) and
-    ' hands each its own report, in the direction its radio button chose, with the «all» distribution filter.
+    ' hands each its own report, in the direction its radio button chose, with the «all» distribution filter; the UK
+    ' chosen under a client's contract is the one its reports take.
     <Fact>
     Public Sub DistributionControl_ReportsHandedToTheirViewers()
+        Dim name = "ООО «Контроль " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@TYPE", "U")
+        Dim dog = Insert(db.ConnectionString(), "DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", client, "@DOG_NPP", 1, "@VID_KONTR", "1",
+                         "@N_KONTR", "К-" & client, "@D_KONTR", New Date(2026, 1, 10))
+        Dim uk = Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@NAMER", name, "@N_PS", "26051627/1000/0000/1/1",
+                        "@D_PS", New Date(2026, 1, 15), "@DOG_ID", dog, "@DOG_NPP", 1)
         Dim main = MainWindow()
         Try
-            Using answers = New ModalAnswers().Answer(Of FrmOTCHET_RASPRED)(Sub(f) f.btnPrint.PerformClick())
+            Using answers = New ModalAnswers().Answer(Of FrmOTCHET_RASPRED)(
+                Sub(f)
+                    f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(name)
+                    f.cmbDogovor.SelectedIndex = 1
+                    f.cmbPS.SelectedIndex = f.cmbPS.FindStringExact("26051627/1000/0000/1/1")
+                    f.btnPrint.PerformClick()
+                End Sub)
                 Run(main, "mnuRaspredOtchet_Click")
             End Using
+            Assert.Equal(uk, FrmOTCHET_RASPRED.PS_ID)
             Dim shown = Application.OpenForms.OfType(Of FrmReportViewer)().ToDictionary(
                 Function(v) v.Text.Substring(v.Text.IndexOf(": ") + 2), Function(v) v.CrystalReportViewer3.ReportSource)
             Assert.Equal(4, shown.Count)
