@@ -453,7 +453,7 @@ Partial Public Class FrmDOGOVOR_Contract
             gridPS_DOG_NPP.TableStyles.Add(TableStyle)
 
             ' CurrentRowIndex is -1 when the grid has no rows, so there is nothing to select.
-            If gridPS_DOG_NPP.CurrentRowIndex >= 0 Then
+            If gridPS_DOG_NPP.CurrentRowIndex >= 0 AndAlso DS.Tables(0).Rows.Count > 0 Then
                 gridPS_DOG_NPP.Select(gridPS_DOG_NPP.CurrentRowIndex)
             End If
         Catch exc As Exception

@@ -87,7 +87,7 @@ Partial Public Class FrmDOGOVOR_Contract
             gridPS_DOG_ID.TableStyles.Add(TableStyleDS)
             ' CurrentRowIndex is -1 when the result has no rows, so a row is only highlighted when
             ' one exists.
-            If gridPS_DOG_ID.CurrentRowIndex >= 0 Then
+            If gridPS_DOG_ID.CurrentRowIndex >= 0 AndAlso DS_local.Tables(0).Rows.Count > 0 Then
                 gridPS_DOG_ID.Select(gridPS_DOG_ID.CurrentRowIndex)
             End If
 

@@ -470,7 +470,7 @@ Partial Public Class FrmDOGOVOR_Credit
 
             ' CurrentRowIndex is -1 when the procedure returns no rows, and then nothing is
             ' selected.
-            If gridPS_DOG_NPP.CurrentRowIndex >= 0 Then
+            If gridPS_DOG_NPP.CurrentRowIndex >= 0 AndAlso DS.Tables(0).Rows.Count > 0 Then
                 gridPS_DOG_NPP.Select(gridPS_DOG_NPP.CurrentRowIndex)
             End If
 

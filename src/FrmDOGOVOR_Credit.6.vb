@@ -183,7 +183,7 @@ Partial Public Class FrmDOGOVOR_Credit
 
             ' CurrentRowIndex is -1 when the result is empty, so Select is called only for a real
             ' row.
-            If gridPS_DOG_ID.CurrentRowIndex >= 0 Then
+            If gridPS_DOG_ID.CurrentRowIndex >= 0 AndAlso DS_Spravka.Tables(0).Rows.Count > 0 Then
                 gridPS_DOG_ID.Select(gridPS_DOG_ID.CurrentRowIndex)
             End If
 
