@@ -593,8 +593,8 @@ Public Class SqlStore
         Return DBNull.Value
     End Function
 
-    ''' <summary>A row matches when every passed parameter that is a column of the table has its value (NULL, '' and an id
-    ''' of 0 match all; a list "*A*# *B*" any of its codes). @UID names the user who asks (one user signs in here), not a filter.</summary>
+    ''' <summary>A row matches when every passed parameter that is a column of the table has its value (NULL, '', an id
+    ''' of 0 and a contract's version DOG_NPP 0 match all; a list "*A*# *B*" any of its codes). @UID names the user who asks (one user signs in here), not a filter.</summary>
     Private Shared Function Matches(r As Dictionary(Of String, Object), passed As Dictionary(Of String, Object), t As Table) As Boolean
         For Each kv In passed
             If kv.Key.Equals("UID", StringComparison.OrdinalIgnoreCase) Then Continue For
@@ -606,6 +606,8 @@ Public Class SqlStore
             If kv.Key.Equals("D_END", StringComparison.OrdinalIgnoreCase) AndAlso passed.ContainsKey("D_BEG") Then Continue For
             ' An id of 0 is the report filters' «все» (keys start at 1): it matches all.
             If kv.Key.EndsWith("_ID", StringComparison.OrdinalIgnoreCase) AndAlso Normal(kv.Value) = "0" Then Continue For
+            ' A contract's version (DOG_NPP, from 1) of 0 is the contract as a whole (CountPS_For_DOGOVOR's count of its UK).
+            If kv.Key.Equals("DOG_NPP", StringComparison.OrdinalIgnoreCase) AndAlso Normal(kv.Value) = "0" Then Continue For
             ' A contract of -1 asks for the rows under no contract (FrmRaspOplata, a client without contracts).
             If kv.Key.Equals("DOG_ID", StringComparison.OrdinalIgnoreCase) AndAlso Normal(kv.Value) = "-1" Then
                 If TypeOf Cell(r, kv.Key) Is DBNull OrElse Normal(Cell(r, kv.Key)) = "0" Then Continue For Else Return False
@@ -2599,8 +2601,6 @@ Public Class SqlStore
             Dim list = take("TYPE")
             If list = "1" OrElse list = "2" Then rules.Add(Function(r) Normal(Cell(r, If(list = "1", "KODOP_FOR_KONTRAKT", "KODOP_FOR_KREDIT"))) <> "0")
         End If
-        ' DOGOVOR_SELECT_LIST_PS lists a contract's UK; @DOG_NPP 0 (CountPS_For_DOGOVOR) asks for the contract as a whole.
-        If name = "DOGOVOR_SELECT_LIST_PS" AndAlso passed.ContainsKey("DOG_NPP") AndAlso Normal(passed("DOG_NPP")) = "0" Then passed.Remove("DOG_NPP")
         ' A contract list passed a UK (@PS_ID: DOGOVOR_SELECT_BY_PS_ID, the payment card's contract; _LIST_KVALK, its currencies;
         ' _LAST_NPP, the register's «текущий УК») keeps the contract that UK is registered on (its DOG_ID).
         If name.StartsWith("DOGOVOR_SELECT") Then
