@@ -666,11 +666,14 @@ Public Class SqlStore
         Save()
     End Sub
 
-    ''' <summary>The distribution of PD over payments, kept as links (table RASPRED: RESIDENT_ID, OPL_ID, PD_ID, SUMK).
-    ''' OPLATA_SPR_CONFIRM_RASPRED adds a link, OPLATA_SPR_CONFIRM_CANCEL_RASPRED takes its sum off the links of the
-    ''' payment and PD, CANCEL_RASPRED drops the client's links (all, no client given); these answer Nothing (the status
-    ''' follows as usual). OPLATA_SELECT_(NOT)RASPRED list the payments distributed onto the PD (the client's payments
-    ''' with a remainder), SPR_CONFIRM_SELECT_(NOT)RASPRED the PD the payment went to (the client's PD with a remainder), each with its columns as the lists join them.</summary>
+    ''' <summary>The distribution of PD over payments, kept as links (table RASPRED: RESIDENT_ID, OPL_ID, PD_ID, SUMK, and
+    ''' D_RASPR the time the link was made). OPLATA_SPR_CONFIRM_RASPRED adds a link, OPLATA_SPR_CONFIRM_CANCEL_RASPRED takes
+    ''' its sum off the links of the payment and PD, CANCEL_RASPRED drops the client's links (all, no client given) whose
+    ''' payment is on @DOG_ID (its own or its UK's contract; NULL: all) and whose time lies in @DATE_BEGIN..@DATE_END (a
+    ''' NULL bound open); these answer Nothing (the status follows as usual). OPLATA_SELECT_(NOT)RASPRED list the payments
+    ''' distributed onto the PD (the client's payments with a remainder), SPR_CONFIRM_SELECT_(NOT)RASPRED the PD the payment
+    ''' went to (the client's PD with a remainder), each with its columns as the lists join them (D_RASPR_THIS_*: the time
+    ''' of the latest link with the PD or payment passed).</summary>
     Private Function Raspred(name As String, args As List(Of SqlArg)) As CallResult
         Dim passed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
         For Each a In args
@@ -685,11 +688,19 @@ Public Class SqlStore
                 For Each c In {"RESIDENT_ID", "OPL_ID", "PD_ID", "SUMK"}
                     link(c) = If(passed.ContainsKey(c), passed(c), DBNull.Value)
                 Next
+                link("D_RASPR") = Date.Now
                 AddRow("RASPRED", links, link)
             Case "OPLATA_SPR_CONFIRM_CANCEL_RASPRED"
                 TakeOff(links, links.Rows.Where(Function(r) same(r, "OPL_ID") AndAlso same(r, "PD_ID")).ToList(), If(passed.ContainsKey("SUMK"), passed("SUMK"), DBNull.Value))
             Case "CANCEL_RASPRED"
-                links.Rows.RemoveAll(Function(r) same(r, "RESIDENT_ID"))
+                Dim payments As Table = Nothing
+                If Not tables.TryGetValue("OPLATA", payments) Then payments = New Table()
+                Dim onContract = Function(l As Dictionary(Of String, Object)) Not passed.ContainsKey("DOG_ID") OrElse IsDBNull(passed("DOG_ID")) OrElse
+                                     payments.Rows.Any(Function(p) Normal(Cell(p, "OPL_ID")) = Normal(Cell(l, "OPL_ID")) AndAlso Normal(Value(p, "DOG_ID")) = Normal(passed("DOG_ID")))
+                ' A bound passed keeps the links made at or after @DATE_BEGIN, at or before @DATE_END (none kept without a time).
+                Dim within = Function(l As Dictionary(Of String, Object), bound As String, after As Boolean) Not passed.ContainsKey(bound) OrElse IsDBNull(passed(bound)) OrElse
+                                 (TypeOf Cell(l, "D_RASPR") Is Date AndAlso If(after, CDate(Cell(l, "D_RASPR")) >= ToDate(passed(bound)), CDate(Cell(l, "D_RASPR")) <= ToDate(passed(bound))))
+                links.Rows.RemoveAll(Function(r) same(r, "RESIDENT_ID") AndAlso onContract(r) AndAlso within(r, "DATE_BEGIN", True) AndAlso within(r, "DATE_END", False))
                 Save()
             Case "OPLATA_OPLATA_RASPRED", "OPLATA_OPLATA_CANCEL_RASPRED", "OPLATA_SELECT_RASPRED_VOZV", "OPLATA_SELECT_NOTRASPRED_VOZV"
                 Return RaspredVozv(name, passed)
@@ -698,7 +709,8 @@ Public Class SqlStore
                 Dim own = If(onPayments, "OPL_ID", "PD_ID"), other = If(onPayments, "PD_ID", "OPL_ID")
                 Dim docs As Table = Nothing
                 If Not tables.TryGetValue(If(onPayments, "OPLATA", "SPR_CONFIRM"), docs) Then docs = New Table()
-                Dim here = Function(r As Dictionary(Of String, Object)) links.Rows.Where(Function(l) Normal(Cell(l, own)) = Normal(Cell(r, own)) AndAlso same(l, other)).Sum(Function(l) Amount(l("SUMK")))
+                Dim withOther = Function(r As Dictionary(Of String, Object)) links.Rows.Where(Function(l) Normal(Cell(l, own)) = Normal(Cell(r, own)) AndAlso same(l, other))
+                Dim here = Function(r As Dictionary(Of String, Object)) withOther(r).Sum(Function(l) Amount(l("SUMK")))
                 Dim picked = If(name.Contains("NOTRASPRED"),
                                 docs.Rows.Where(Function(r) same(r, "RESIDENT_ID") AndAlso Remainder(r) > 0),
                                 docs.Rows.Where(Function(r) here(r) > 0))
@@ -707,6 +719,7 @@ Public Class SqlStore
                 For Each r In picked
                     rs.Rows.Add(rs.Columns.Select(Function(c)
                                                       If c.StartsWith("SUM_RASPR_THIS") Then Return CObj(here(r))
+                                                      If c.StartsWith("D_RASPR_THIS") Then Return If(withOther(r).Select(Function(l) Cell(l, "D_RASPR")).LastOrDefault(Function(d) TypeOf d Is Date), DBNull.Value)
                                                       If c = "SUM_RASPR_ALL" OrElse c = "SUM_RASPR" Then Return Distributed(r) + Refunded(r)
                                                       If c = "SUM_OST" Then Return Remainder(r)
                                                       If c.EndsWith("_DOG_ID") Then Return Value(r, "DOG_ID")

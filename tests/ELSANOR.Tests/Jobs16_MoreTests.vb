@@ -91,32 +91,57 @@ Public Class Jobs16_MoreTests
             Assert.Equal(ids(2), CInt(distributed.Cells("H_OPL_ID").Value))
             Assert.Equal(100D, CDec(distributed.Cells("H_SUM_RASPR_THIS_PD").Value))
             Assert.Equal(400D, CDec(distributed.Cells("H_SUM_OST").Value))
+            Assert.Equal(Today, CDate(distributed.Cells("H_D_RASPR_THIS_PD").Value).Date)
         Finally
             CloseMainWindow()
         End Try
     End Sub
-    ' 16.26 Mass cancellation of the distribution for one client: that client's PD lose the payments distributed
-    ' onto them, another client's distribution stays.
+    ' 16.26 Mass cancellation of the distribution: one client's contracts К-1 and К-2, each with its UK and a payment and
+    ' a PD kept under the UK (as their cards save them), each payment distributed onto its UK's PD. Cancelled for a day
+    ' before the links were made, both stay; for К-1, only К-1's link goes (its payment is on К-1 through its UK);
+    ' another client's distribution stays.
     <Fact>
     Public Sub MassCancelDistribution_DropsTheClientsDistributionOnly()
-        Dim name As String = Nothing, otherName As String = Nothing
-        Dim ids = NewContractWithPdAndPayment("Отмена", name)
+        Dim client = NewClient("Отмена")
+        Dim otherName As String = Nothing
         Dim others = NewContractWithPdAndPayment("Отмена", otherName)
-        For Each d In {ids, others}
+        Dim onUk = Function(k As Integer) As Integer()
+                       Dim dog = Insert(db.ConnectionString(), "DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", client.Item1, "@DOG_NPP", 1, "@VID_KONTR", "1",
+                                        "@N_KONTR", "К-" & k & "-" & client.Item1, "@D_KONTR", New Date(2026, 1, 10))
+                       Dim uk = Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", client.Item1, "@N_PS", "2601026" & k & "/1000/0000/1/1",
+                                       "@D_PS", New Date(2026, 1, 15), "@DOG_ID", dog, "@DOG_NPP", 1)
+                       Dim pd = Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@PD_ID", "@RESIDENT_ID", client.Item1, "@PS_ID", uk, "@DOG_ID", DBNull.Value,
+                                       "@KODD", "01_3", "@D_DOC", New Date(2026, 2, 1), "@VALK", "840", "@SUMK", 300D, "@PRIZ_138", "2")
+                       Dim paid = Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client.Item1, "@PS_ID", uk, "@DOG_ID", DBNull.Value,
+                                         "@DIRECTION", "1", "@KODOP", "10100", "@D_REFER", New Date(2026, 1, 20), "@VALK", "840", "@SUMK", 500D, "@PRIZ_138", "2")
+                       Return {client.Item1, pd, paid}
+                   End Function
+        Dim k1 = onUk(1), k2 = onUk(2)
+        For Each d In {k1, k2, others}
             Rows(db.ConnectionString(), "OPLATA_SPR_CONFIRM_RASPRED", "@RESIDENT_ID", d(0), "@OPL_ID", d(2), "@PD_ID", d(1), "@SUMK", 100D, "@RC", 0)
         Next
+        Dim linked = Function(d As Integer()) Rows(db.ConnectionString(), "OPLATA_SELECT_RASPRED", "@RESIDENT_ID", d(0), "@PD_ID", d(1)).Rows.Count
+        Dim outOfRange As Integer() = Nothing
         Dim main = MainWindow()
         Try
             Using answers = New ModalAnswers()
                 answers.Answer(Of FrmCancelRaspredAll)(
                     Sub(f)
-                        f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(name)
+                        f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(client.Item2)
+                        f.tbBEG.Text = Today.AddDays(-1).ToString("dd.MM.yyyy")
+                        f.tbEND.Text = f.tbBEG.Text
+                        Run(f, "btnRun_Click")
+                        outOfRange = {linked(k1), linked(k2)}
+                        f.tbBEG.Text = "" : f.tbEND.Text = ""
+                        f.cmbDogovor.SelectedIndex = f.cmbDogovor.FindString("Контракт № К-1-" & client.Item1 & " ")
                         Run(f, "btnRun_Click")
                     End Sub)
                 Run(main, "mnuCancelRaspredAll_Click")
                 Assert.Contains(answers.Texts, Function(t) t.Contains("Массовая отмена распределения ПД на Платежи завершена"))
             End Using
-            Assert.Empty(Rows(db.ConnectionString(), "OPLATA_SELECT_RASPRED", "@RESIDENT_ID", ids(0), "@PD_ID", ids(1)).Rows)
+            Assert.Equal({1, 1}, outOfRange)
+            Assert.Equal(0, linked(k1))
+            Assert.Equal(1, linked(k2))
             Assert.Equal(others(2), CInt(Rows(db.ConnectionString(), "OPLATA_SELECT_RASPRED", "@RESIDENT_ID", others(0), "@PD_ID", others(1)).Rows.Cast(Of DataRow).Single()("OPL_ID")))
         Finally
             CloseMainWindow()
