@@ -594,14 +594,18 @@ Public Class SqlStore
     End Function
 
     ''' <summary>A row matches when every passed parameter that is a column of the table has its value (NULL, '', an id
-    ''' of 0 and a contract's version DOG_NPP 0 match all; a list "*A*# *B*" any of its codes). @UID names the user who asks (one user signs in here), not a filter.</summary>
-    Private Shared Function Matches(r As Dictionary(Of String, Object), passed As Dictionary(Of String, Object), t As Table) As Boolean
+    ''' of 0 and a contract's version DOG_NPP 0 match all; a list "*A*# *B*" any of its codes). @UID names the user who asks (one user signs in here), not a filter.
+    ''' A row kept under a UK without a contract of its own (a PD of the 181-И card: PS_ID, DOG_ID NULL) is on its UK's
+    ''' contract: it matches @DOG_ID (and -1, no contract) by the UK's DOG_ID.</summary>
+    Private Function Matches(r As Dictionary(Of String, Object), passed As Dictionary(Of String, Object), t As Table) As Boolean
         For Each kv In passed
             If kv.Key.Equals("UID", StringComparison.OrdinalIgnoreCase) Then Continue For
             If TypeOf kv.Value Is DBNull OrElse kv.Value Is Nothing OrElse TdsType.ToText(kv.Value) = "" Then Continue For
             ' The net number 000 is the operator who sees every client's records.
             If kv.Key.Equals("NSET", StringComparison.OrdinalIgnoreCase) AndAlso TdsType.ToText(kv.Value).Trim() = "000" Then Continue For
             If Not t.Columns.Contains(kv.Key, StringComparer.OrdinalIgnoreCase) Then Continue For
+            ' The row's contract is its own, else its UK's (Value: Joined).
+            Dim own = If(kv.Key.Equals("DOG_ID", StringComparison.OrdinalIgnoreCase), Value(r, kv.Key), Cell(r, kv.Key))
             ' @D_END passed with @D_BEG ends the period asked for (U4512_LIST_ESVT), not a UK's end date D_END.
             If kv.Key.Equals("D_END", StringComparison.OrdinalIgnoreCase) AndAlso passed.ContainsKey("D_BEG") Then Continue For
             ' An id of 0 is the report filters' «все» (keys start at 1): it matches all.
@@ -610,15 +614,15 @@ Public Class SqlStore
             If kv.Key.Equals("DOG_NPP", StringComparison.OrdinalIgnoreCase) AndAlso Normal(kv.Value) = "0" Then Continue For
             ' A contract of -1 asks for the rows under no contract (FrmRaspOplata, a client without contracts).
             If kv.Key.Equals("DOG_ID", StringComparison.OrdinalIgnoreCase) AndAlso Normal(kv.Value) = "-1" Then
-                If TypeOf Cell(r, kv.Key) Is DBNull OrElse Normal(Cell(r, kv.Key)) = "0" Then Continue For Else Return False
+                If TypeOf own Is DBNull OrElse Normal(own) = "0" Then Continue For Else Return False
             End If
             ' A list of codes as the selection forms pass it, "*A*# *B*": the row's value is one of them.
             Dim text = TdsType.ToText(kv.Value).Trim()
             If text.Length > 1 AndAlso text.StartsWith("*") AndAlso text.EndsWith("*") Then
-                If Not text.Split("#"c).Any(Function(c) Normal(c.Trim().Trim("*"c)) = Normal(Cell(r, kv.Key))) Then Return False
+                If Not text.Split("#"c).Any(Function(c) Normal(c.Trim().Trim("*"c)) = Normal(own)) Then Return False
                 Continue For
             End If
-            If Normal(Cell(r, kv.Key)) <> Normal(kv.Value) Then Return False
+            If Normal(own) <> Normal(kv.Value) Then Return False
         Next
         Return True
     End Function

@@ -164,13 +164,20 @@ Public Class Jobs16_DistributionTests
         Return {client, pd, paid, uk}
     End Function
 
-    ' 16.24 Distribution of a PD made in the 181-И card (it names only its UK): the PD is listed with the UK's number and
-    ' its contract's number and kind, so it may be distributed; 100 of the UK's payment (listed with its UK number) is
-    ' put onto it by hand.
+    ' 16.24 Distribution of a PD made in the 181-И card (it names only its UK): choosing the UK (which chooses its contract)
+    ' lists the PD, not the PD of the client's other contract's UK; the PD is listed with the UK's number and its contract's
+    ' number and kind, so it may be distributed; 100 of the UK's payment (listed with its UK number) is put onto it by hand.
     <Fact>
     Public Sub DistributePd_OfAUkTakesItsContractThroughTheUk()
         Dim name As String = Nothing
         Dim ids = NewUkWithPdAndPayment("ПД УК", "26010024/1000/0000/1/1", name)
+        Dim dog = Insert(db.ConnectionString(), "DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", ids(0), "@DOG_NPP", 1, "@VID_KONTR", "1",
+                         "@N_KONTR", "К-" & ids(0) & "-2", "@D_KONTR", New Date(2026, 1, 11))
+        Dim uk2 = Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", ids(0), "@NAMER", name, "@N_PS", "26010024/1000/0000/1/2",
+                         "@D_PS", New Date(2026, 1, 16), "@DOG_ID", dog, "@DOG_NPP", 1)
+        Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@PD_ID", "@RESIDENT_ID", ids(0), "@PS_ID", uk2, "@KODD", "01_3", "@DIRECTION", DBNull.Value,
+               "@D_DOC", New Date(2026, 2, 2), "@N_GTD", "10000000/020226/0000004", "@VALP", "840", "@SUMP", 200D, "@VALK", "840", "@SUMK", 200D,
+               "@TYPE", DBNull.Value, "@DOG_ID", DBNull.Value, "@DOG_NPP", DBNull.Value, "@PRIZ_138", "2")
         Dim main = MainWindow()
         Try
             Dim uk As String = Nothing, contract As String = Nothing, payment As String = Nothing, distributed As Decimal
@@ -178,6 +185,8 @@ Public Class Jobs16_DistributionTests
                 answers.Answer(Of FrmRaspSpr_Confirm)(
                     Sub(f)
                         f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(name)
+                        f.cmbUK.SelectedIndex = f.cmbUK.FindStringExact("26010024/1000/0000/1/1")
+                        Assert.Equal({ids(1)}, f.gridPD.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("PD_ID").Value)))
                         Dim listed = f.gridPD.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PD_ID").Value) = ids(1))
                         uk = CStr(listed.Cells("N_PS").Value)
                         contract = CStr(listed.Cells("N_KONTR").Value)
