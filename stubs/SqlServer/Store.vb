@@ -2843,11 +2843,13 @@ Public Class SqlStore
                 If Normal(Cell(r, "GROUP_ID")) = "-1" AndAlso tables.TryGetValue("RESIDENTS", members) Then Return members.Rows.Where(Function(x) Normal(Cell(x, "BANK_ID")) = Normal(Cell(r, "BANK_ID"))).Count()
                 Return If(tables.TryGetValue("RESIDENTS_GROUPS", members), members.Rows.Where(Function(x) Normal(Cell(x, "GROUP_ID")) = Normal(Cell(r, "GROUP_ID"))).Count(), 0)
         End Select
-        If ContractColumns.Contains(column.ToUpperInvariant()) AndAlso r.ContainsKey("PS_ID") AndAlso Not TypeOf Cell(r, "DOG_ID") Is DBNull Then
+        ' (The same column with _DOG, as DOGOVOR_SELECT_LIST_PS lists them: the UK's contract's, even where the UK keeps its own.)
+        Dim contractColumn = If(column.ToUpperInvariant().EndsWith("_DOG"), column.Substring(0, column.Length - 4), column)
+        If ContractColumns.Contains(contractColumn.ToUpperInvariant()) AndAlso r.ContainsKey("PS_ID") AndAlso Not TypeOf Cell(r, "DOG_ID") Is DBNull Then
             Dim t As Table = Nothing
             Dim version = If(tables.TryGetValue("DOGOVOR", t), t.Rows.FirstOrDefault(Function(x) Normal(Cell(x, "DOG_ID")) = Normal(Cell(r, "DOG_ID")) AndAlso
                                                                                          (TypeOf Cell(r, "DOG_NPP") Is DBNull OrElse Normal(Cell(x, "DOG_NPP")) = Normal(Cell(r, "DOG_NPP")))), Nothing)
-            If version IsNot Nothing Then Return Cell(version, column)
+            If version IsNot Nothing Then Return Cell(version, contractColumn)
         End If
         ' A row of a UK's records (PS_ID) answers the UK's number and date, and, under no contract of its own, the UK's
         ' contract (DOG_ID, DOG_NPP) and its columns (but SUMK where the row keeps its own, even NULL: a PD's or payment's sum
