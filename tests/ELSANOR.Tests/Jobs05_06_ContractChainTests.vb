@@ -36,6 +36,13 @@ Public Class Jobs05_06_ContractChainTests
         Return CType(grid, DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(column).FormattedValue)).ToArray()
     End Function
 
+    ''' <summary>The texts a card's old-style grid paints in the given columns of its first row (Mono's own formatting).</summary>
+    Private Shared Function Painted(grid As DataGrid, ParamArray columns As String()) As String()
+        Dim styles = grid.TableStyles(grid.DataMember).GridColumnStyles
+        Dim paint = GetType(DataGridTextBoxColumn).GetMethod("GetFormattedValue", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {GetType(CurrencyManager), GetType(Integer)}, Nothing)
+        Return columns.Select(Function(c) CStr(paint.Invoke(styles(c), {grid.BindingContext(grid.DataSource, grid.DataMember), 0}))).ToArray()
+    End Function
+
     <Fact>
     Public Sub ContractAddendumAndUK_EnteredInTheirCards_AreListedAndReopened() ' 5.2, 5.4, 5.5, 5.8, 6.2, 6.4
         Using jobs As New DocumentJobs(db)
@@ -68,6 +75,8 @@ Public Class Jobs05_06_ContractChainTests
                 Sub(d)
                     edited = d.tbN_DOPSOGL.Text & " " & d.tbSUMK.Text
                     d.tbSUMK.Text = "1300"
+                    d.tbR3_G7.Text = "200"
+                    d.cmbVID_USLUG.SelectedIndex = d.cmbVID_USLUG.FindStringExact("20100")
                     d.btnSave.PerformClick()
                 End Sub)
                 frm.Edit()
@@ -107,6 +116,16 @@ Public Class Jobs05_06_ContractChainTests
             jobs.Driving(Of FrmUK_Contract)(Sub() uk.Edit(),
                 Sub(card) Jobs06_UkMoreTests.OnCard(card, Sub() contractShown = Jobs06_UkMoreTests.Field(card, "tbN_KONTR").Text & " " & Decimal.Parse(Jobs06_UkMoreTests.Field(card, "tbSUMK").Text)))
             Assert.Equal("К-100 " & 1300D.ToString("0.00"), contractShown)
+
+            ' The contract card lists the UK with the columns of its contract's version (FrmDOGOVOR_Contract.7.vb:61-69).
+            frm = jobs.Open(Of FrmMDI_DOGOVOR)(MDI.MDIForm.Dogovor)
+            Dim ukColumns As String() = Nothing
+            Using answers = New ModalAnswers().Answer(Of FrmDOGOVOR_Contract)(
+                Sub(d) ukColumns = Painted(d.gridPS_DOG_ID, "N_KONTR_DOG", "D_KONTR_DOG", "KVALK_DOG", "SUMK_DOG", "D_END_DOG", "R3_G7_DOG", "VID_USLUG_DOG"))
+                frm.Edit()
+                Assert.True(answers.Texts.Count = 0, String.Join(" | ", answers.Texts))
+            End Using
+            Assert.Equal({"К-100", "10.01.2024", "840", 1300D.ToString("N2"), "31.12.2025", 200D.ToString("N2"), "20100"}, ukColumns)
         End Using
     End Sub
 
