@@ -387,14 +387,24 @@ Public Class Jobs05_09EditorsTests
     End Function
 
     <Fact>
-    Public Sub ViewContract_ShowsItsMainInformationReport() ' 5.10
+    Public Sub ViewContract_ShowsItsMainInformationReport() ' 5.10, of a contract with a UK registered in the UK card
         Using jobs As New DocumentJobs(db)
-            Contract(jobs, Partner(jobs))
+            Registered(jobs)
             Dim frm = jobs.Open(Of FrmMDI_DOGOVOR)(MDI.MDIForm.Dogovor)
             Dim text = Viewed(jobs, Sub() frm.View())
             Assert.Empty(jobs.Messages)
             Assert.Contains("DOGOVOR_REPORT", text)
             Assert.Contains("К-1", text)
+            ' «Информация о паспортах сделок» (DOGOVOR_SELECT_LIST_PS): the UK's row with its contract's fields.
+            Dim section = text.Substring(text.IndexOf("--- Информация о паспортах сделок ---")).Split({vbCrLf}, StringSplitOptions.None).Skip(3).Take(2).ToList()
+            Dim columns = section(0).Split({" | "}, StringSplitOptions.None).Select(Function(c) c.Trim()).ToList()
+            Dim cells = section(1).Split({" | "}, StringSplitOptions.None).Select(Function(c) c.Trim()).ToList()
+            Dim uk = Function(column As String) cells(columns.IndexOf(column))
+            Assert.Equal("К-1", uk("N_KONTR_DOG"))
+            Assert.Equal("10.01.2024", uk("D_KONTR_DOG"))
+            Assert.Equal("840", uk("KVALK_DOG"))
+            Assert.Equal("1000", uk("SUMK_DOG"))
+            Assert.Equal("31.12.2025", uk("D_END_DOG"))
         End Using
     End Sub
 
