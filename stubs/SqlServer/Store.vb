@@ -674,7 +674,7 @@ Public Class SqlStore
     ''' D_RASPR the time the link was made). OPLATA_SPR_CONFIRM_RASPRED adds a link, OPLATA_SPR_CONFIRM_CANCEL_RASPRED takes
     ''' its sum off the links of the payment and PD, CANCEL_RASPRED drops the client's links (all, no client given) whose
     ''' payment is on @DOG_ID (its own or its UK's contract; NULL: all) and whose time lies in @DATE_BEGIN..@DATE_END (a
-    ''' NULL bound open); these answer Nothing (the status follows as usual). OPLATA_SELECT_(NOT)RASPRED list the payments
+    ''' NULL bound open; RC 5 when a bound is passed and no link is dropped); these answer Nothing (the status follows as usual). OPLATA_SELECT_(NOT)RASPRED list the payments
     ''' distributed onto the PD (the client's payments with a remainder), SPR_CONFIRM_SELECT_(NOT)RASPRED the PD the payment
     ''' went to (the client's PD with a remainder), each with its columns as the lists join them (D_RASPR_THIS_*: the time
     ''' of the latest link with the PD or payment passed).</summary>
@@ -704,8 +704,10 @@ Public Class SqlStore
                 ' A bound passed keeps the links made at or after @DATE_BEGIN, at or before @DATE_END (none kept without a time).
                 Dim within = Function(l As Dictionary(Of String, Object), bound As String, after As Boolean) Not passed.ContainsKey(bound) OrElse IsDBNull(passed(bound)) OrElse
                                  (TypeOf Cell(l, "D_RASPR") Is Date AndAlso If(after, CDate(Cell(l, "D_RASPR")) >= ToDate(passed(bound)), CDate(Cell(l, "D_RASPR")) <= ToDate(passed(bound))))
-                links.Rows.RemoveAll(Function(r) same(r, "RESIDENT_ID") AndAlso onContract(r) AndAlso within(r, "DATE_BEGIN", True) AndAlso within(r, "DATE_END", False))
+                Dim removed = links.Rows.RemoveAll(Function(r) same(r, "RESIDENT_ID") AndAlso onContract(r) AndAlso within(r, "DATE_BEGIN", True) AndAlso within(r, "DATE_END", False))
                 Save()
+                ' RC 5: no link made within the range passed (FrmCancelRaspredAll: «распределений не выявлено»).
+                If removed = 0 AndAlso {"DATE_BEGIN", "DATE_END"}.Any(Function(b) passed.ContainsKey(b) AndAlso Not IsDBNull(passed(b))) Then Return StatusAnswer(5)
             Case "OPLATA_OPLATA_RASPRED", "OPLATA_OPLATA_CANCEL_RASPRED", "OPLATA_SELECT_RASPRED_VOZV", "OPLATA_SELECT_NOTRASPRED_VOZV"
                 Return RaspredVozv(name, passed)
             Case "OPLATA_SELECT_RASPRED", "OPLATA_SELECT_NOTRASPRED", "SPR_CONFIRM_SELECT_RASPRED", "SPR_CONFIRM_SELECT_NOTRASPRED"

@@ -137,6 +137,7 @@ Public Class Jobs16_MoreTests
                         Run(f, "btnRun_Click")
                     End Sub)
                 Run(main, "mnuCancelRaspredAll_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("за указанный диапазон дат распределений не выявлено"))
                 Assert.Contains(answers.Texts, Function(t) t.Contains("Массовая отмена распределения ПД на Платежи завершена"))
             End Using
             Assert.Equal({1, 1}, outOfRange)
