@@ -2470,8 +2470,7 @@ Public Class SqlStore
     ''' out of passed): a line naming a key reads that key's row only (an id of 0, a code '' none: a new UK card, a
     ''' counterparty without a country); VID_KONTR_SELECT @TYPE 3 and 4 (the contract cards' lists) the kinds that are not
     ''' credit agreements (TYPE 2); DOGOVOR_SELECT_BY_ID's @VID_KONTR a class (1 contracts, 5 credit agreements); the
-    ''' *_LAST_NPP procedures each contract's last version; IN_PART_SELECT_BY_PS, for a UK on a contract, the counterparties of the UK and of its contract; OPLATA_SELECT_FOR_RASPRED
-    ''' @DOG_ID -1 the payments under no contract.</summary>
+    ''' *_LAST_NPP procedures each contract's last version; IN_PART_SELECT_BY_PS, for a UK on a contract, the counterparties of the UK and of its contract.</summary>
     Private Function NarrowedBy(name As String, info As ProcInfo, passed As Dictionary(Of String, Object)) As Func(Of Dictionary(Of String, Object), Boolean)
         Dim keyValue = If(info.Key <> "" AndAlso Not info.Key.Contains("+") AndAlso passed.ContainsKey(info.Key), passed(info.Key), Nothing)
         Dim notCredit = name = "VID_KONTR_SELECT" AndAlso passed.ContainsKey("TYPE") AndAlso (Normal(passed("TYPE")) = "3" OrElse Normal(passed("TYPE")) = "4")
@@ -2482,9 +2481,6 @@ Public Class SqlStore
             passed.Remove("VID_KONTR")
         End If
         Dim last = name.EndsWith("_LAST_NPP")
-        ' OPLATA_SELECT_FOR_RASPRED @DOG_ID -1 (FrmRaspOplata, a client without contracts): the payments under no contract.
-        Dim noContract = name = "OPLATA_SELECT_FOR_RASPRED" AndAlso passed.ContainsKey("DOG_ID") AndAlso Normal(passed("DOG_ID")) = "-1"
-        If noContract Then passed.Remove("DOG_ID")
         Dim partner As Object = Nothing, ofUk As Object = Nothing
         If name = "IN_PART_SELECT_BY_PS" AndAlso passed.ContainsKey("PS_ID") Then
             Dim ps As Table = Nothing
@@ -2497,8 +2493,7 @@ Public Class SqlStore
                            (partner Is Nothing OrElse Normal(Cell(r, "PARTNER_ID")) = Normal(partner) OrElse Normal(Cell(r, "PS_ID")) = Normal(ofUk)) AndAlso
                            (Not notCredit OrElse Normal(Cell(r, "TYPE")) <> "2") AndAlso
                            (Not credit.HasValue OrElse IsCredit(Value(r, "VID_KONTR")) = credit.Value) AndAlso
-                           (Not last OrElse CInt(Computed("PR_LAST", r)) = 1) AndAlso
-                           (Not noContract OrElse TypeOf Cell(r, "DOG_ID") Is DBNull)
+                           (Not last OrElse CInt(Computed("PR_LAST", r)) = 1)
     End Function
 
     ''' <summary>@FLAG_NO_AUTHORISE 1, the lists' filter «not authorised» (payments, PD, VO, UK, contracts): only the rows

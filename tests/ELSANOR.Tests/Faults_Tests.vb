@@ -162,9 +162,14 @@ Public Class Faults_Tests
     End Sub
 
     ' 16.23 «Распределение платежей» for a payment made without a contract (its client has one, so the list shows all
-    ' the client's payments): the window of its distribution over PD opens on the payment.
+    ' the client's payments): the window of its distribution over PD opens on the payment. A client with no contract
+    ' at all (the window asks for @DOG_ID -1) has its payments listed too.
     <Fact>
     Public Sub DistributePayment_WithoutAContractOpens()
+        Dim alone = NewClient("Без контрактов")
+        Dim alonePaid = Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", alone.Item1, "@DOG_ID", DBNull.Value, "@DIRECTION", "1", "@KODOP", "10100",
+                               "@D_REFER", New Date(2026, 1, 20), "@VALK", "840", "@SUMK", 100D)
+        Dim aloneListed As Integer() = Nothing
         Dim client = NewClient("Без контракта")
         Insert(db.ConnectionString(), "DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", client.Item1, "@DOG_NPP", 1, "@VID_KONTR", "1",
                "@N_KONTR", "И-" & client.Item1, "@D_KONTR", New Date(2026, 1, 10))
@@ -176,6 +181,8 @@ Public Class Faults_Tests
             Using answers = New ModalAnswers()
                 answers.Answer(Of FrmRaspOplata)(
                     Sub(f)
+                        f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(alone.Item2)
+                        aloneListed = f.gridOplata.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("OPL_ID").Value)).ToArray()
                         f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(client.Item2)
                         f.gridOplata.CurrentCell = f.gridOplata.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("OPL_ID").Value) = paid).Cells("OPL_ID")
                         Run(f, "btnRaspPD_Click")
@@ -188,6 +195,7 @@ Public Class Faults_Tests
             CloseMainWindow()
         End Try
         Assert.True(opened)
+        Assert.Equal({alonePaid}, aloneListed)
     End Sub
 
 End Class
