@@ -102,8 +102,9 @@ Partial Public Class FrmMDI_DOGOVOR
 
                 Dim ref As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(maxNPP_SQL)
                 If ref.Status <> BCCAS.Security.ExecuteCommandStatus.Successful Then BCCAS.Message.Error("Ошибка чтения информации Контрактов и Договоров.", ref.Error, "Контракты (Договоры)")
-                ' A given dogID selects that contract. Otherwise the row is chosen by type.
-                table.UpdateDataSource(ref.DT, type, If(dogID.HasValue, New BCCAS.Data.PrimaryKey From {{"DOG_ID", dogID}}, Nothing), BCCAS.Data.UpdateSettings.All)
+                ' A given dogID selects that contract. Otherwise the contract current before the reload
+                ' stays current while it is listed; else the row is chosen by type.
+                table.UpdateDataSource(ref.DT, type, New BCCAS.Data.PrimaryKey From {{"DOG_ID", If(dogID, currentDogID)}}, BCCAS.Data.UpdateSettings.All)
                 VK.FFrmMain.GetMDIForm(MDI.MDIForm.Dogovor).Text = GetFormName()
                 VK.FFrmMain.FFrmDebug.AddText("MDI: ДОГОВОРЫ (RESIDENT_ID=" & maxNPP_SQL.Parameters("@RESIDENT_ID").Value & ")")
 

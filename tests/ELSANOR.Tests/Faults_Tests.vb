@@ -81,17 +81,40 @@ Public Class Faults_Tests
         End Try
     End Sub
 
-    ' 4.6 «Обновить информацию» keeps the client chosen in the main window current.
+    ' 4.6 «Обновить информацию» keeps the client chosen in the main window current, and its contract К-2 (typed in the
+    ' contract card after К-1) current in «Контракты (договоры)».
     <Fact>
     Public Sub Refresh_KeepsTheChosenClient()
         NewClient("Обновление")
         Dim chosen = NewClient("Обновление").Item1
+        Insert(db.ConnectionString(), "IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", chosen, "@NAMEP", "Lieferant GmbH", "@KODS", "276", "@TYPE", "1")
         Dim main = MainWindow()
         Try
             ShowMain(main)
             Choose(main, chosen)
+            Run(main, "mnuDogovor_Click")
+            Dim contracts = DirectCast(main.GetMDIForm(MDI.MDIForm.Dogovor), FrmMDI_DOGOVOR)
+            For Each number In {"К-1", "К-2"}
+                Using answers = New ModalAnswers().Answer(Of FrmDOGOVOR_Contract)(
+                    Sub(d)
+                        d.cmbListInPartner.SelectedIndex = 0
+                        d.tbN_KONTR.Text = number
+                        d.tbD_KONTR.Text = "10.01.2024"
+                        d.cmbKVALK.SelectedIndex = d.cmbKVALK.FindStringExact("840")
+                        d.tbSUMK.Text = "1000"
+                        d.tbD_END.Text = "31.12.2025"
+                        d.btnSave.PerformClick()
+                    End Sub)
+                    contracts.Add(True)
+                    Assert.True(answers.Texts.Count = 1 AndAlso answers.Texts(0).Contains("добавлен"), String.Join(" | ", answers.Texts))
+                End Using
+            Next
+            Dim k2 = CInt(Rows(db.ConnectionString(), "DOGOVOR_SELECT_LAST_NPP", "@RESIDENT_ID", chosen).Rows.Cast(Of DataRow).Single(Function(r) CStr(r("N_KONTR")) = "К-2")("DOG_ID"))
+            contracts.Table.SetCurrentRow(New BCCAS.Data.PrimaryKey From {{"DOG_ID", k2}})
+            Assert.Equal(k2, MDI.CurrentID.DOG_ID)
             Run(main, "toolActions_ItemClicked", main.toolActions, New ToolStripItemClickedEventArgs(main.btnRefresh))
             Assert.Equal(chosen, MDI.CurrentID.RESIDENT_ID)
+            Assert.Equal(k2, MDI.CurrentID.DOG_ID)
         Finally
             CloseMainWindow()
         End Try
