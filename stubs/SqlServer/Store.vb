@@ -2646,6 +2646,12 @@ Public Class SqlStore
             If most IsNot Nothing Then rules.Add(Function(r) TypeOf Value(r, "D_END") Is Date AndAlso CDate(Value(r, "D_END")).Date <= Today.AddDays(CInt(most)))
             If take("PR_NOT_SHOW_END_SAN_PERIOD") = "1" Then rules.Add(Function(r) TypeOf Value(r, "D_END_SAN_PERIOD") Is Date AndAlso CDate(Value(r, "D_END_SAN_PERIOD")) > Today)
         End If
+        ' UK_SELECT_FOR_PROLONG (12.9) lists the UK whose contract carries the prolongation sign (PRIZ_PROLONG '*'), of the
+        ' kind @TYPE_UK when given (its @D_END_BEG..@D_END_END, the contract's D_END, and @N_PS_S..@N_PS_PO: the ranges below).
+        If name = "UK_SELECT_FOR_PROLONG" Then
+            Dim kind = take("TYPE_UK")
+            rules.Add(Function(r) Not TypeOf Value(r, "PRIZ_PROLONG") Is DBNull AndAlso (kind Is Nothing OrElse KindOf(r) = kind))
+        End If
         If name = "UK_SELECT_181" Then
             Dim kind = take("TYPE")
             If kind IsNot Nothing AndAlso kind <> "0" Then rules.Add(Function(r) Normal(Value(r, "IS_CONTRACT")) = If(kind = "2", "0", "1"))
@@ -2671,7 +2677,7 @@ Public Class SqlStore
         ' numbers @N_PS_S..@N_PS_PO (16.3), PD_SELECT_FOR_SET_*'s PD dates @D_DOC_BEG..@D_DOC_END (16.6), the 173-FZ warnings'
         ' @DAYS_BEFORE_S..@DAYS_BEFORE_PO. A text bound is its value's start (a UK number's first eight digits).
         If name.StartsWith("OPLATA_SELECT") OrElse name.StartsWith("FIND_") OrElse CheckReports.Contains(name) OrElse (name.StartsWith("UVED_") AndAlso name.EndsWith("_LOG_SELECT")) OrElse name = "SPR_SELECT_BY_RESIDENT_ID" OrElse
-           name.StartsWith("PS_SELECT_FOR_") OrElse name.StartsWith("PD_SELECT_FOR_") OrElse name.StartsWith("CRP_WARNING_173_19_1_") Then
+           name.StartsWith("PS_SELECT_FOR_") OrElse name.StartsWith("PD_SELECT_FOR_") OrElse name.StartsWith("CRP_WARNING_173_19_1_") OrElse name = "UK_SELECT_FOR_PROLONG" Then
             For Each k In passed.Keys.Where(Function(x) x.EndsWith("_BEG") OrElse x.EndsWith("_END") OrElse x.EndsWith("_LIST") OrElse x.EndsWith("_S") OrElse x.EndsWith("_PO")).ToList()
                 Dim bound = passed(k), column = k.Substring(0, k.LastIndexOf("_"c))
                 passed.Remove(k)
@@ -2682,7 +2688,7 @@ Public Class SqlStore
                 Else
                     Dim upper = k.EndsWith("_END") OrElse k.EndsWith("_PO")
                     rules.Add(Function(r)
-                                  Dim v = If(CheckReports.Contains(name) OrElse name.StartsWith("FIND_") OrElse name.StartsWith("CRP_WARNING_173_19_1_"), Value(r, column), Cell(r, column))
+                                  Dim v = If(CheckReports.Contains(name) OrElse name.StartsWith("FIND_") OrElse name.StartsWith("CRP_WARNING_173_19_1_") OrElse name = "UK_SELECT_FOR_PROLONG", Value(r, column), Cell(r, column))
                                   If TypeOf v Is DBNull Then Return False
                                   Dim c = If(TypeOf bound Is Date OrElse TypeOf v Is Date, TdsType.ToDate(v).Date.CompareTo(TdsType.ToDate(bound).Date),
                                              If(Decimal.TryParse(TdsType.ToText(v), NumberStyles.Float, CultureInfo.InvariantCulture, Nothing), Amount(v).CompareTo(Amount(bound)), String.CompareOrdinal(Left(Normal(v), Normal(bound).Length), Normal(bound))))

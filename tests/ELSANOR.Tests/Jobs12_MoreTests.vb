@@ -30,12 +30,18 @@ Public Class Jobs12_MoreTests
     Private Function NewClientWithUk(name As String, nPS As String) As Integer()
         Dim client = SavedClient(db.ConnectionString(), name)
         Dim partner = Insert(db.ConnectionString(), "IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", client, "@NAMEP", "Partner GmbH", "@KODS", "276", "@TYPE", "1")
-        Dim contract = Rows(db.ConnectionString(), "DOGOVOR_INSERT", "@RESIDENT_ID", client, "@VID_KONTR", "2", "@PARTNER_ID", partner, "@N_KONTR", "К-" & nPS.Substring(0, 8),
-                            "@D_KONTR", New Date(2026, 1, 15), "@PRIZ_PROLONG", "*", "@KVALK", "840", "@SUMK", 1000D, "@D_END", New Date(2026, 12, 31),
+        Return {client, NewUk(client, partner, name, nPS, New Date(2026, 12, 31), "*"), partner}
+    End Function
+
+    ''' <summary>A contract of the client's (of the kind the UK number's 20th digit names, ending on dEnd, with the sign
+    ''' «содержатся условия о возможности продления (пролонгации)» prolong: "*" or NULL, as FrmDOGOVOR_Contract sends it)
+    ''' and a UK on it; the UK's id.</summary>
+    Private Function NewUk(client As Integer, partner As Integer, name As String, nPS As String, dEnd As Date, prolong As Object) As Integer
+        Dim contract = Rows(db.ConnectionString(), "DOGOVOR_INSERT", "@RESIDENT_ID", client, "@VID_KONTR", nPS.Substring(19, 1), "@PARTNER_ID", partner, "@N_KONTR", "К-" & nPS.Substring(0, 8),
+                            "@D_KONTR", New Date(2026, 1, 15), "@PRIZ_PROLONG", prolong, "@KVALK", "840", "@SUMK", 1000D, "@D_END", dEnd,
                             "@UID", BCCAS.Current.User.UID, "@DOG_ID_ORIGINAL", 0, "@DOG_ID", 0, "@DOG_NPP", 0, "@RC", 0).Rows(0)
-        Dim uk = Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@NAMEB_OFORM", "АО «Банк»", "@D_PS", New Date(2026, 2, 1), "@N_PS", nPS,
-                        "@NAMER", name, "@DOG_ID", contract("DOG_ID"), "@DOG_NPP", contract("DOG_NPP"))
-        Return {client, uk}
+        Return Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@NAMEB_OFORM", "АО «Банк»", "@D_PS", New Date(2026, 2, 1), "@N_PS", nPS,
+                      "@NAMER", name, "@DOG_ID", contract("DOG_ID"), "@DOG_NPP", contract("DOG_NPP"))
     End Function
 
     ' 12.1 Информер валютного контроля: a message of the analysis is listed under its kind; «Не отображать
@@ -252,13 +258,20 @@ Public Class Jobs12_MoreTests
         Assert.Equal("12020002/1481/0000/6/1", numbers("WARN_173_19_1_3_PROC"))
     End Sub
 
-    ' 12.9 Контроль продления даты завершения у УК с автопролонгацией: the chosen UK are saved as the report's
-    ' selection and the prolongation report is shown; the list filtered again shows the UK chosen.
+    ' 12.9 Контроль продления даты завершения у УК с автопролонгацией: the list by «Тип контракта» and «Дата завершения
+    ' исполнения обязательств» shows the UK of contracts with prolongation of that kind ending in the range, and so does
+    ' the report; the chosen UK are saved as the report's selection and the prolongation report is shown; the list
+    ' filtered again shows the UK chosen.
     <Fact>
     Public Sub Prolongation_SavesTheChosenUkAndShowsTheReport()
         Dim name = "ООО «Пролонгация " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
         Dim ids = NewClientWithUk(name, "12090001/1481/0000/2/1")
-        Dim chosen As Integer() = Nothing
+        ' Ending after and before the range, without prolongation, of another kind.
+        NewUk(ids(0), ids(2), name, "12090003/1481/0000/2/1", New Date(2027, 7, 4), "*")
+        NewUk(ids(0), ids(2), name, "12090004/1481/0000/2/1", New Date(2026, 9, 7), "*")
+        NewUk(ids(0), ids(2), name, "12090005/1481/0000/2/1", New Date(2026, 11, 20), DBNull.Value)
+        NewUk(ids(0), ids(2), name, "12090006/1481/0000/1/1", New Date(2026, 11, 20), "*")
+        Dim chosen As Integer() = Nothing, listed As Integer() = Nothing
         Dim main = MainWindow()
         Try
             Dim answers = New ModalAnswers()
@@ -266,7 +279,11 @@ Public Class Jobs12_MoreTests
                 answers.Answer(Of FrmOTCHET_PROLONG)(
                 Sub(f)
                     Jobs12_ToDoTests.PickResident(f.cmbResidents, name)
+                    Jobs12_ToDoTests.PickResident(f.cmbKodContract, "2-")
+                    f.tbD_END_C.Text = "17.10.2026"
+                    f.tbD_END_PO.Text = "15.01.2027"
                     f.BtnFilter.PerformClick()
+                    listed = f.gridPS.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("PS_ID").Value)).ToArray()
                     f.gridPS.ChooseRow(f.gridPS.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PS_ID").Value) = ids(1)).Index, True)
                     f.RadioBtnView.Checked = True
                     f.btnPrint.PerformClick()
@@ -277,12 +294,14 @@ Public Class Jobs12_MoreTests
                 Assert.True(answers.Texts.Count = 0, String.Join(" | ", answers.Texts))
             End Using
             Assert.IsType(Of UK_PROLONG)(Jobs12_ToDoTests.ShownReport().ReportSource)
+            Assert.Equal({ids(1)}, ReportRows().Select(Function(r) CInt(r("PS_ID"))).ToArray())
         Finally
             Jobs12_ToDoTests.CloseViewers()
             CloseMainWindow()
         End Try
         Dim saved = Rows(db.ConnectionString(), "TUNER_REPORTS_SELECT", "@UID", BCCAS.Current.User.UID, "@REPORT_NAME", "FRMOTCHET_PROLONG")
         Assert.Contains(saved.Rows.Cast(Of DataRow)(), Function(r) CInt(r("PS_ID")) = ids(1) AndAlso CInt(r("RESIDENT_ID")) = ids(0))
+        Assert.Equal({ids(1)}, listed)
         Assert.Equal({ids(1)}, chosen)
     End Sub
 
