@@ -520,7 +520,7 @@ Public Class SqlStore
 
     Private Shared ReadOnly NoArgs As New Dictionary(Of String, Object)
 
-    ''' <summary>A column the selecting procedures compute, not stored: the days left to D_END (KOL_DAY, 0 without
+    ''' <summary>A column the selecting procedures compute, not stored: the days left to D_END (KOL_DAY; a UK's, its contract's; 0 without
     ''' one), the user's mark PR_SELECT (1 for a UK marked for a report in TUNER_REPORTS) or MARK, SELECT_FLAG (False, none ticked), the sum of a PD or payment distributed (SUMK_RASP, onto
     ''' refunds SUMK_RASP_VOZV, both SUMK_RASP_ALL) and left (SUMK_OSTATOK), whether a contract is free for a new UK (PR_READY_SELECT) and its last addendum (PR_LAST), a foreign account's last FNS query (ES_D_CREATE, FNS_REPLY_TYPE), a row's maker's name (UID_NAME), a notice journal's row its actions and payment, an FNS receipt's its changer's name (UID_FNS_NAME); any other as Joined answers it.</summary>
     Private Function Computed(column As String, r As Dictionary(Of String, Object)) As Object
@@ -534,7 +534,7 @@ Public Class SqlStore
             Case "SUMK_RASP_ALL"
                 Return Distributed(r) + Refunded(r)
             Case "KOL_DAY"
-                Dim d = Cell(r, "D_END")
+                Dim d = Value(r, "D_END")
                 Return If(TypeOf d Is Date, CInt((DirectCast(d, Date).Date - Today).TotalDays), 0)
             Case "D_END_SAN_PERIOD", "DAYS_BEFORE"
                 ' A 173-FZ warning's «предполагаемая дата выявления нарушения»: 34 working days after the month of its expected

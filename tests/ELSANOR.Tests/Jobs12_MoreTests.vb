@@ -271,7 +271,7 @@ Public Class Jobs12_MoreTests
         NewUk(ids(0), ids(2), name, "12090004/1481/0000/2/1", New Date(2026, 9, 7), "*")
         NewUk(ids(0), ids(2), name, "12090005/1481/0000/2/1", New Date(2026, 11, 20), DBNull.Value)
         NewUk(ids(0), ids(2), name, "12090006/1481/0000/1/1", New Date(2026, 11, 20), "*")
-        Dim chosen As Integer() = Nothing, listed As Integer() = Nothing
+        Dim chosen As Integer() = Nothing, listed As Integer() = Nothing, daysLeft = 0
         Dim main = MainWindow()
         Try
             Dim answers = New ModalAnswers()
@@ -284,6 +284,7 @@ Public Class Jobs12_MoreTests
                     f.tbD_END_PO.Text = "15.01.2027"
                     f.BtnFilter.PerformClick()
                     listed = f.gridPS.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("PS_ID").Value)).ToArray()
+                    daysLeft = CInt(f.gridPS.Rows(0).Cells("KOL_DAY").Value)
                     f.gridPS.ChooseRow(f.gridPS.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PS_ID").Value) = ids(1)).Index, True)
                     f.RadioBtnView.Checked = True
                     f.btnPrint.PerformClick()
@@ -302,6 +303,8 @@ Public Class Jobs12_MoreTests
         Dim saved = Rows(db.ConnectionString(), "TUNER_REPORTS_SELECT", "@UID", BCCAS.Current.User.UID, "@REPORT_NAME", "FRMOTCHET_PROLONG")
         Assert.Contains(saved.Rows.Cast(Of DataRow)(), Function(r) CInt(r("PS_ID")) = ids(1) AndAlso CInt(r("RESIDENT_ID")) = ids(0))
         Assert.Equal({ids(1)}, listed)
+        ' «Кол-во дней до ДЗИО» counts to the UK's end date, its contract's.
+        Assert.Equal(CInt((New Date(2026, 12, 31) - Today).TotalDays), daysLeft)
         Assert.Equal({ids(1)}, chosen)
     End Sub
 
