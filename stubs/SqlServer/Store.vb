@@ -129,8 +129,9 @@ Public Class SqlStore
             If name = "RESIDENTS_DELETE" AndAlso ClientInUse(args) IsNot Nothing Then Return ClientInUse(args)
             If name = "RESIDENTS_DELETE" OrElse name = "RESIDENTS_DELETE_ALL" Then ClientRowsDeleted(args)
             If name = "SPR_CONFIRM_DELETE" Then Return DeleteCertificate(args)
-            ' DOGOVOR_SELECT_NO_UK (11.37) lists the client's contracts no UK is registered on, as the contract list's «без УК» (@FLAG_UK 0).
-            If name = "DOGOVOR_SELECT_NO_UK" Then args.Add(New SqlArg With {.Name = "FLAG_UK", .Value = 0})
+            ' DOGOVOR_SELECT_NO_UK (11.37) lists the client's contracts no UK is registered on, as the contract list's «без УК» (@FLAG_UK 0);
+            ' so does DOGOVOR_SELECT_TO_UK (12.8, those to be registered), a contract list report (CheckReport).
+            If name = "DOGOVOR_SELECT_NO_UK" OrElse name = "DOGOVOR_SELECT_TO_UK" Then args.Add(New SqlArg With {.Name = "FLAG_UK", .Value = 0})
             ' DOGOVOR_SELECT_LIST_OPLATA_ALL (the contract report of 11.37) answers all the contract's payments.
             If name = "DOGOVOR_SELECT_LIST_OPLATA_ALL" Then Return PaymentsOf("DOGOVOR_SELECT_LIST_OPLATA", args)
             ' VK_INFORMER_SELECT's second set (D_FINISH, read as the analysis time) is the finish of the bank's last analysis.
@@ -1942,7 +1943,7 @@ Public Class SqlStore
 
     ''' <summary>The list and check reports of issue 35 (CheckReport).</summary>
     Private Shared ReadOnly CheckReports As String() = {"OTCHET_OPLATA_ADVANCE", "PS_CHECK_F2_R62_G3_DATE", "SPR_CONFIRM_CHECK_SUMK_2", "OTCHET_VIOLATIONS", "STAT_OVK",
-        "PS_LIST_SALDO", "PS_LIST_ZADOL", "DOGOVOR_LIST_SALDO", "DOGOVOR_LIST_ZADOL", "PS_RPT_PS_OPEN", "PS_RPT_PS_WORK", "PS_RPT_PS_TO_CLOSE"}
+        "PS_LIST_SALDO", "PS_LIST_ZADOL", "DOGOVOR_LIST_SALDO", "DOGOVOR_LIST_ZADOL", "DOGOVOR_SELECT_TO_UK", "PS_RPT_PS_OPEN", "PS_RPT_PS_WORK", "PS_RPT_PS_TO_CLOSE"}
 
     ''' <summary>The list and check reports of issue 35, from the rows kept (ReportRows: the report's filters), each row with the
     ''' columns of its procedures.tsv line as the selecting procedures answer them (stored, else joined).
@@ -1960,8 +1961,8 @@ Public Class SqlStore
     ''' The UK and contract lists, each row with the client's name and its Settlement sums at @D_CALC (NULL: today), of the bank (rows of no bank:
     ''' every bank's): PS_LIST_SALDO (11.32) the UK of the clients the user marked for the saldo report (TUNER_REPORTS, report
     ''' PS_SALDO, as its form saves them); PS_LIST_ZADOL (11.34) the UK of credit agreements, @PR_CLOSE 1 on register (no
-    ''' D_CLOSE), 2 taken off, @FLAG_PEREOF 1 those whose currency changed (PS_IZMEN_ZADOL); DOGOVOR_LIST_SALDO (11.33) /
-    ''' _ZADOL (11.35): the last version of each contract / credit agreement (@NO_PS '*': with no UK on it), @SALDO_VALUE /
+    ''' D_CLOSE), 2 taken off, @FLAG_PEREOF 1 those whose currency changed (PS_IZMEN_ZADOL); DOGOVOR_LIST_SALDO (11.33; so
+    ''' DOGOVOR_SELECT_TO_UK, 12.8) / _ZADOL (11.35): the last version of each contract / credit agreement (@NO_PS '*': with no UK on it), @SALDO_VALUE /
     ''' @ZADOL_VALUE 1 zero, 2 not zero, 3 positive, 4 negative. PS_RPT_PS_OPEN / _TO_CLOSE (11.38): the UK on register at
     ''' @D_CALC (D_PS by it, no D_CLOSE before it), _TO_CLOSE those whose contract ended (D_END) before it; DAYS_COUNT the days
     ''' since that end; PS_RPT_PS_WORK the UK with payments (D_REFER) or PD (D_DOC) from @D_CALC_BEG to @D_CALC_END,

@@ -262,19 +262,27 @@ Public Class Jobs12_ToDoTests
         Assert.IsType(Of OTCHET_DT_12MR)(ShownReport().ReportSource)
     End Sub
 
-    ' 12.8 Список контрактов, рекомендуемых к постановке на учёт: the client's contracts are shown in the report.
+    ' 12.8 Список контрактов, рекомендуемых к постановке на учёт: the client's contracts without a UK are shown in the
+    ' report; not one whose UK is registered, nor one signed before the «с» date given.
     <Fact>
     Public Sub ContractsForRegistration_ShowsTheClientsContracts()
         Dim resident = SavedClient(db.ConnectionString(), "ООО «Контракт»")
-        ' The contract as its card (FrmDOGOVOR_Contract) saves it, with its counterparty as its card (FrmIn_PartnerD) saves it.
+        ' The contracts as their card (FrmDOGOVOR_Contract) saves them, with their counterparty as its card (FrmIn_PartnerD) saves it.
         Dim partner = Insert(db.ConnectionString(), "IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", resident, "@NAMEP", "Partner GmbH", "@KODS", "276", "@TYPE", "1")
-        Rows(db.ConnectionString(), "DOGOVOR_INSERT", "@RESIDENT_ID", resident, "@VID_KONTR", "1", "@PARTNER_ID", partner, "@N_KONTR", "К-2026/77",
-             "@D_KONTR", #3/2/2026#, "@KVALK", "840", "@SUMK", 1000D, "@D_END", #12/31/2026#, "@UID", BCCAS.Current.User.UID,
-             "@DOG_ID_ORIGINAL", 0, "@DOG_ID", 0, "@DOG_NPP", 0, "@RC", 0)
+        Dim contract = Function(number As String, signed As Date) Rows(db.ConnectionString(), "DOGOVOR_INSERT", "@RESIDENT_ID", resident, "@VID_KONTR", "1", "@PARTNER_ID", partner, "@N_KONTR", number,
+             "@D_KONTR", signed, "@KVALK", "840", "@SUMK", 1000D, "@D_END", #12/31/2026#, "@UID", BCCAS.Current.User.UID,
+             "@DOG_ID_ORIGINAL", 0, "@DOG_ID", 0, "@DOG_NPP", 0, "@RC", 0).Rows(0)
+        contract("К-2026/77", #3/2/2026#)
+        contract("К-2025/79", #3/2/2025#)
+        Dim registered = contract("К-2026/78", #3/3/2026#)
+        ' The UK registered on К-2026/78, as the UK card (FrmUK_Contract) saves it.
+        Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", resident, "@NAMEB_OFORM", "АО «Банк»", "@D_PS", #3/10/2026#, "@N_PS", "26030078/1481/0000/1/1",
+               "@NAMER", "ООО «Контракт»", "@DOG_ID", registered("DOG_ID"), "@DOG_NPP", registered("DOG_NPP"))
         Dim main = MainWindow()
         Using answers = New ModalAnswers().Answer(Of FrmListDogovorForOpenPS)(
             Sub(f)
                 PickResident(f.cmbResidents, "ООО «Контракт»")
+                f.txtDKONTR_C.Text = "01.01.2026"
                 f.RadioBtnPrintWindow.Checked = True
                 f.btnPrint.PerformClick()
             End Sub)
@@ -288,7 +296,7 @@ Public Class Jobs12_ToDoTests
         End Using
         Assert.IsType(Of LIST_DOGOVOR_FOR_OPEN_UK)(ShownReport().ReportSource)
         Dim data = CType(GetType(CrystalDecisions.CrystalReports.Engine.ReportDocument).GetProperty("Tables", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(ShownReport().ReportSource), IList(Of DataTable))
-        Assert.Contains(data.Single().Rows.Cast(Of DataRow)(), Function(r) CStr(r("N_KONTR")) = "К-2026/77")
+        Assert.Equal({"К-2026/77"}, data.Single().Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("N_KONTR"))))
     End Sub
 
     ' 12.4 Предупреждение нарушений → п. 8.8 Инструкции 181-И: the chosen client and the days before the control term
