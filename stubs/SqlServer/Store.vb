@@ -596,7 +596,7 @@ Public Class SqlStore
     ''' <summary>A row matches when every passed parameter that is a column of the table has its value (NULL, '', an id
     ''' of 0 and a contract's version DOG_NPP 0 match all; a list "*A*# *B*" any of its codes). @UID names the user who asks (one user signs in here), not a filter.
     ''' A row kept under a UK without a contract of its own (a PD of the 181-И card: PS_ID, DOG_ID NULL) is on its UK's
-    ''' contract: it matches @DOG_ID (and -1, no contract) by the UK's DOG_ID.</summary>
+    ''' contract: it matches @DOG_ID (and -1, no contract) by the UK's DOG_ID, @DOG_NPP by the UK's DOG_NPP.</summary>
     Private Function Matches(r As Dictionary(Of String, Object), passed As Dictionary(Of String, Object), t As Table) As Boolean
         For Each kv In passed
             If kv.Key.Equals("UID", StringComparison.OrdinalIgnoreCase) Then Continue For
@@ -605,7 +605,7 @@ Public Class SqlStore
             If kv.Key.Equals("NSET", StringComparison.OrdinalIgnoreCase) AndAlso TdsType.ToText(kv.Value).Trim() = "000" Then Continue For
             If Not t.Columns.Contains(kv.Key, StringComparer.OrdinalIgnoreCase) Then Continue For
             ' The row's contract is its own, else its UK's (Value: Joined).
-            Dim own = If(kv.Key.Equals("DOG_ID", StringComparison.OrdinalIgnoreCase), Value(r, kv.Key), Cell(r, kv.Key))
+            Dim own = If({"DOG_ID", "DOG_NPP"}.Contains(kv.Key.ToUpperInvariant()), Value(r, kv.Key), Cell(r, kv.Key))
             ' @D_END passed with @D_BEG ends the period asked for (U4512_LIST_ESVT), not a UK's end date D_END.
             If kv.Key.Equals("D_END", StringComparison.OrdinalIgnoreCase) AndAlso passed.ContainsKey("D_BEG") Then Continue For
             ' An id of 0 is the report filters' «все» (keys start at 1): it matches all.

@@ -94,7 +94,8 @@ Public Class Db_FiltersTests
     End Sub
 
     <Fact>
-    Public Sub FilterContractKinds_ListTheContractsPaymentsAndPdOfTheKinds() ' 5.1, 7.1, 9.1 «Код вида контракта» (@VID_KONTR "12349", "56")
+    Public Sub FilterContractKinds_ListTheContractsPaymentsAndPdOfTheKinds() ' 5.1, 7.1, 9.1 «Код вида контракта» (@VID_KONTR "12349", "56");
+        ' 4.7, 7.1, 9.1 «по текущему контракту (договору) / доп. соглашению» (@DOG_ID, @DOG_NPP) lists those kept under its UK
         Using jobs As New DocumentJobs(db)
             Dim loose = jobs.AddPayment("10")
             Dim ps = jobs.RegisterUK()
@@ -117,6 +118,12 @@ Public Class Db_FiltersTests
                 Choose(documents, documents.DocumentsContextMenuFilter, documents.menuFilterContractType_56)
                 Assert.Empty(Listed(documents, "N_GTD"))
                 Choose(documents, documents.DocumentsContextMenuFilter, documents.menuFilterContractType_12349)
+                Assert.Equal({"А-1"}, Listed(documents, "N_GTD"))
+                Choose(contracts, contracts.DOGContextMenuFilter, contracts.menuFilterContractType_12349) ' К-1 current
+                Choose(payments, payments.DocumentsContextMenuFilter, payments.menuFilterAll)
+                Choose(payments, payments.DocumentsContextMenuFilter, payments.menuFilterCurrentContractNpp)
+                Assert.Equal({underUk}, Jobs07_PaymentsTests.Listed(payments).ToArray())
+                Choose(documents, documents.DocumentsContextMenuFilter, documents.menuFilterCurrentContractNpp)
                 Assert.Equal({"А-1"}, Listed(documents, "N_GTD"))
             Finally
                 FrmMDI_DOGOVOR.Filter = FrmMDI_DOGOVOR.FilterDogovor.NoFilter
