@@ -142,16 +142,20 @@ Public Class Jobs05_06_ContractChainTests
             jobs.Insert("VID_KONTR_INSERT", "@KOD", "@NAMEVID", "Договор поручения (5.5, 6.6)", "@TYPE", 3)
             Dim frm = jobs.Open(Of FrmMDI_DOGOVOR)(MDI.MDIForm.Dogovor)
             frm.Table.CurrentCell = frm.Table.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("DOG_ID").Value) = CInt(uk("DOG_ID"))).Cells("DOG_ID")
-            Dim listed As String() = Nothing, ukListed As String() = Nothing
+            Dim listed As String() = Nothing, ukListed As String() = Nothing, ofVersion As String() = Nothing
             jobs.Driving(Of FrmDOGOVOR_Contract)(Sub() frm.Edit(),
                 Sub(card) Jobs06_UkMoreTests.OnCard(card, Sub()
                                                               listed = CType(card.gridOPLATA.DataSource, DataSet).Tables("OPLATA").Rows.Cast(Of DataRow).Select(Function(r) Convert.ToString(r("OPL_ID"))).ToArray()
+                                                              ' «по текущему доп. соглашению»: the UK stands on the version shown.
+                                                              card.RadiobtnOPLATA_for_DOG_NPP.Checked = True
+                                                              ofVersion = CType(card.gridOPLATA.DataSource, DataSet).Tables("OPLATA").Rows.Cast(Of DataRow).Select(Function(r) Convert.ToString(r("OPL_ID"))).ToArray()
                                                               ukListed = CType(card.gridPS_DOG_ID.DataSource, DataSet).Tables("PS_DOG_ID").Rows.Cast(Of DataRow).Select(Function(r) Convert.ToString(r("PS_ID")) & " " & Convert.ToString(r("N_PS"))).ToArray()
                                                               card.cmbKodContract.SelectedIndex = card.cmbKodContract.FindStringExact("Договор поручения (5.5, 6.6)")
                                                               card.btnSave.PerformClick()
                                                           End Sub))
             Assert.DoesNotContain(jobs.Messages, Function(m) m.Contains("DBNull"))
             Assert.Equal({CStr(opl)}, listed)
+            Assert.Equal({CStr(opl)}, ofVersion)
             Assert.Equal({ps & " " & CStr(uk("N_PS"))}, ukListed)
             Assert.Equal({"Тип контракта (доп. соглашения), по которому оформлен ПС, может быть 1, 2, 3, 4, 9."}, jobs.Messages)
 
