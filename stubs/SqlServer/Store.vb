@@ -2537,10 +2537,10 @@ Public Class SqlStore
         End If
         ' RESIDENTS_SELECT @GROUP_ID (the main window's «Группа») the group's members (-1, the standard group: all), so the
         ' rows of the group's clients of the search's FIND_* (clients, contracts, UK, PD, payments), of a check report and of
-        ' the 173-FZ warnings' CRP_WARNING_173_19_1_* and of the mass windows' UK lists PS_SELECT_FOR_* (16.2, 16.3, 16.5)
-        ' (by RESIDENT_ID; NULL: all); RESIDENTS_GROUP_SELECT_BY_RESIDENT_ID (the client card's groups) the groups of
+        ' the 173-FZ warnings' CRP_WARNING_173_19_1_*, of the mass windows' UK lists PS_SELECT_FOR_* (16.2, 16.3, 16.5) and of
+        ' UK_SELECT_FOR_PROLONG (12.9) (by RESIDENT_ID; NULL: all); RESIDENTS_GROUP_SELECT_BY_RESIDENT_ID (the client card's groups) the groups of
         ' @RESIDENT_ID: by RESIDENTS_GROUPS.
-        If name = "RESIDENTS_SELECT" OrElse name.StartsWith("FIND_") OrElse name.StartsWith("PS_SELECT_FOR_") OrElse name = "RESIDENTS_GROUP_SELECT_BY_RESIDENT_ID" OrElse CheckReports.Contains(name) OrElse name.StartsWith("CRP_WARNING_173_19_1_") Then
+        If name = "RESIDENTS_SELECT" OrElse name.StartsWith("FIND_") OrElse name.StartsWith("PS_SELECT_FOR_") OrElse name = "RESIDENTS_GROUP_SELECT_BY_RESIDENT_ID" OrElse CheckReports.Contains(name) OrElse name.StartsWith("CRP_WARNING_173_19_1_") OrElse name = "UK_SELECT_FOR_PROLONG" Then
             Dim own = name = "RESIDENTS_GROUP_SELECT_BY_RESIDENT_ID"
             Dim by = If(own, "RESIDENT_ID", "GROUP_ID"), listed = If(own, "GROUP_ID", "RESIDENT_ID")
             Dim v = take(by), members As Table = Nothing

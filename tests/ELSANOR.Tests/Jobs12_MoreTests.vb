@@ -271,7 +271,12 @@ Public Class Jobs12_MoreTests
         NewUk(ids(0), ids(2), name, "12090004/1481/0000/2/1", New Date(2026, 9, 7), "*")
         NewUk(ids(0), ids(2), name, "12090005/1481/0000/2/1", New Date(2026, 11, 20), DBNull.Value)
         NewUk(ids(0), ids(2), name, "12090006/1481/0000/1/1", New Date(2026, 11, 20), "*")
-        Dim chosen As Integer() = Nothing, listed As Integer() = Nothing, daysLeft = 0
+        ' Another client's UK that fits, outside the client's group (as the group editor saves it).
+        NewClientWithUk(name & " 2", "12090007/1481/0000/2/1")
+        Dim group = "Пролонгация " & name
+        Rows(db.ConnectionString(), "RESIDENTS_GROUPS_INSERT", "@GROUP_ID", Insert(db.ConnectionString(), "RESIDENTS_GROUP_INSERT", "@GROUP_ID", "@UID", BCCAS.Current.User.UID, "@GROUP_NAME", group,
+             "@GROUP_DESCRIPTION", DBNull.Value, "@GROUP_PUBLIC", 1, "@GROUP_CONTROL", 0, "@GROUP_RESIDENTS", 0), "@RESIDENT_ID", ids(0))
+        Dim chosen As Integer() = Nothing, listed As Integer() = Nothing, byGroup As Integer() = Nothing, daysLeft = 0
         Dim main = MainWindow()
         Try
             Dim answers = New ModalAnswers()
@@ -290,6 +295,9 @@ Public Class Jobs12_MoreTests
                     f.btnPrint.PerformClick()
                     f.BtnFilter.PerformClick()
                     chosen = f.gridPS.ChosenRowsIndex.Select(Function(i) CInt(f.gridPS.Rows(i).Cells("PS_ID").Value)).ToArray()
+                    f.cmbGroups.SelectedIndex = f.cmbGroups.FindStringExact(group)
+                    f.BtnFilter.PerformClick()
+                    byGroup = f.gridPS.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("PS_ID").Value)).ToArray()
                 End Sub)
                 Run(main, "mnuListUKToProlong_Click")
                 Assert.True(answers.Texts.Count = 0, String.Join(" | ", answers.Texts))
@@ -306,6 +314,7 @@ Public Class Jobs12_MoreTests
         ' «Кол-во дней до ДЗИО» counts to the UK's end date, its contract's.
         Assert.Equal(CInt((New Date(2026, 12, 31) - Today).TotalDays), daysLeft)
         Assert.Equal({ids(1)}, chosen)
+        Assert.Equal({ids(1)}, byGroup)
     End Sub
 
     ' 12.9 «Экспорт информации в Excel»: the chosen UK are written to the report's workbook (with its client's telex).
