@@ -2516,7 +2516,10 @@ Public Class SqlStore
     ''' name; PS_SELECT_FOR_PEREOF (16.2) leaves out the UK that already hold a change (UK_MOD) of @D_PS_MOD on the basis
     ''' @PRIZ_PEREOF (the change about to be made, no columns of the UK), or of any basis from @FILTR_D_BEG to @FILTR_D_END.</summary>
     Private Function Filtered(name As String, narrow As Func(Of Dictionary(Of String, Object), Boolean), passed As Dictionary(Of String, Object)) As Func(Of Dictionary(Of String, Object), Boolean)
-        If Not name.Contains("SELECT") AndAlso Not name.StartsWith("FIND_") AndAlso Not name.StartsWith("CRP_WARNING_173_19_1_") AndAlso Not CheckReports.Contains(name) Then Return narrow
+        ' The reports over joined rows (a check report, the search, the 173-FZ warnings, the prolongation list): their ranges
+        ' read a row's column as it answers it (Value), their @GROUP_ID keeps the group's clients.
+        Dim joinedReport = CheckReports.Contains(name) OrElse name.StartsWith("FIND_") OrElse name.StartsWith("CRP_WARNING_173_19_1_") OrElse name = "UK_SELECT_FOR_PROLONG"
+        If Not name.Contains("SELECT") AndAlso Not joinedReport Then Return narrow
         Dim rules As New List(Of Func(Of Dictionary(Of String, Object), Boolean))
         Dim take = Function(k As String) As String
                        Dim v As Object = Nothing
@@ -2536,11 +2539,10 @@ Public Class SqlStore
             rules.Add(Function(r) Not done.Contains(Normal(Cell(r, "PS_ID"))))
         End If
         ' RESIDENTS_SELECT @GROUP_ID (the main window's «Группа») the group's members (-1, the standard group: all), so the
-        ' rows of the group's clients of the search's FIND_* (clients, contracts, UK, PD, payments), of a check report and of
-        ' the 173-FZ warnings' CRP_WARNING_173_19_1_*, of the mass windows' UK lists PS_SELECT_FOR_* (16.2, 16.3, 16.5) and of
-        ' UK_SELECT_FOR_PROLONG (12.9) (by RESIDENT_ID; NULL: all); RESIDENTS_GROUP_SELECT_BY_RESIDENT_ID (the client card's groups) the groups of
-        ' @RESIDENT_ID: by RESIDENTS_GROUPS.
-        If name = "RESIDENTS_SELECT" OrElse name.StartsWith("FIND_") OrElse name.StartsWith("PS_SELECT_FOR_") OrElse name = "RESIDENTS_GROUP_SELECT_BY_RESIDENT_ID" OrElse CheckReports.Contains(name) OrElse name.StartsWith("CRP_WARNING_173_19_1_") OrElse name = "UK_SELECT_FOR_PROLONG" Then
+        ' rows of the group's clients of a joined report (the search's FIND_*: clients, contracts, UK, PD, payments) and of
+        ' the mass windows' UK lists PS_SELECT_FOR_* (16.2, 16.3, 16.5) (by RESIDENT_ID; NULL: all);
+        ' RESIDENTS_GROUP_SELECT_BY_RESIDENT_ID (the client card's groups) the groups of @RESIDENT_ID: by RESIDENTS_GROUPS.
+        If name = "RESIDENTS_SELECT" OrElse joinedReport OrElse name.StartsWith("PS_SELECT_FOR_") OrElse name = "RESIDENTS_GROUP_SELECT_BY_RESIDENT_ID" Then
             Dim own = name = "RESIDENTS_GROUP_SELECT_BY_RESIDENT_ID"
             Dim by = If(own, "RESIDENT_ID", "GROUP_ID"), listed = If(own, "GROUP_ID", "RESIDENT_ID")
             Dim v = take(by), members As Table = Nothing
@@ -2677,8 +2679,8 @@ Public Class SqlStore
         ' The ranges X_BEG..X_END and X_S..X_PO and the lists X_LIST, also of the mass windows' lists: PS_SELECT_FOR_CLOSE's UK
         ' numbers @N_PS_S..@N_PS_PO (16.3), PD_SELECT_FOR_SET_*'s PD dates @D_DOC_BEG..@D_DOC_END (16.6), the 173-FZ warnings'
         ' @DAYS_BEFORE_S..@DAYS_BEFORE_PO. A text bound is its value's start (a UK number's first eight digits).
-        If name.StartsWith("OPLATA_SELECT") OrElse name.StartsWith("FIND_") OrElse CheckReports.Contains(name) OrElse (name.StartsWith("UVED_") AndAlso name.EndsWith("_LOG_SELECT")) OrElse name = "SPR_SELECT_BY_RESIDENT_ID" OrElse
-           name.StartsWith("PS_SELECT_FOR_") OrElse name.StartsWith("PD_SELECT_FOR_") OrElse name.StartsWith("CRP_WARNING_173_19_1_") OrElse name = "UK_SELECT_FOR_PROLONG" Then
+        If joinedReport OrElse name.StartsWith("OPLATA_SELECT") OrElse (name.StartsWith("UVED_") AndAlso name.EndsWith("_LOG_SELECT")) OrElse name = "SPR_SELECT_BY_RESIDENT_ID" OrElse
+           name.StartsWith("PS_SELECT_FOR_") OrElse name.StartsWith("PD_SELECT_FOR_") Then
             For Each k In passed.Keys.Where(Function(x) x.EndsWith("_BEG") OrElse x.EndsWith("_END") OrElse x.EndsWith("_LIST") OrElse x.EndsWith("_S") OrElse x.EndsWith("_PO")).ToList()
                 Dim bound = passed(k), column = k.Substring(0, k.LastIndexOf("_"c))
                 passed.Remove(k)
@@ -2689,7 +2691,7 @@ Public Class SqlStore
                 Else
                     Dim upper = k.EndsWith("_END") OrElse k.EndsWith("_PO")
                     rules.Add(Function(r)
-                                  Dim v = If(CheckReports.Contains(name) OrElse name.StartsWith("FIND_") OrElse name.StartsWith("CRP_WARNING_173_19_1_") OrElse name = "UK_SELECT_FOR_PROLONG", Value(r, column), Cell(r, column))
+                                  Dim v = If(joinedReport, Value(r, column), Cell(r, column))
                                   If TypeOf v Is DBNull Then Return False
                                   Dim c = If(TypeOf bound Is Date OrElse TypeOf v Is Date, TdsType.ToDate(v).Date.CompareTo(TdsType.ToDate(bound).Date),
                                              If(Decimal.TryParse(TdsType.ToText(v), NumberStyles.Float, CultureInfo.InvariantCulture, Nothing), Amount(v).CompareTo(Amount(bound)), String.CompareOrdinal(Left(Normal(v), Normal(bound).Length), Normal(bound))))
