@@ -3522,7 +3522,7 @@ Public Class SqlStore
     End Function
 
     ''' <summary>DOGOVOR_SELECT_LIST_OPLATA: the payments (OPLATA) of a contract: those of its DOG_ID or of a UK (PS) on it,
-    ''' of the version @DOG_NPP (a UK's payment: its UK's; 0 or none: all), @TYPE 1 those written off to a UK, 2 the others (none: all, so _ALL). UK_OPLATA_SELECT: a UK's payments,
+    ''' of the version @DOG_NPP (a UK's payment: its UK's; 0, NULL or none: all), @TYPE 1 those written off to a UK, 2 the others (none: all, so _ALL). UK_OPLATA_SELECT: a UK's payments,
     ''' OPLATA rows (OPLATA_TYPE 0) and those of its VBK, OPLATA_VBK rows (OPLATA_TYPE 1, OPL_ID their OPL_VBK_ID); CRP_VBK_OPLATA_138
     ''' (a credit VBK's operations) the same, those up to @D_CALC, by date. UK_PD_SELECT: a UK's PD so, SPR_CONFIRM rows (PD_TYPE 0)
     ''' and SPR_CONFIRM_VBK rows (PD_TYPE 1, PD_ID their PD_VBK_ID), each of its subsection of section III; a credit UK's
@@ -3559,7 +3559,7 @@ Public Class SqlStore
         Else
             Dim uks = rowsOf("PS").Where(Function(x) Normal(Cell(x, "DOG_ID")) = arg("DOG_ID")).Select(Function(x) Normal(Cell(x, "PS_ID"))).ToList()
             For Each r In rowsOf("OPLATA").Where(Function(x) Normal(Cell(x, "DOG_ID")) = arg("DOG_ID") OrElse uks.Contains(Normal(Cell(x, "PS_ID"))))
-                If arg("DOG_NPP") <> "" AndAlso arg("DOG_NPP") <> "0" AndAlso Normal(Value(r, "DOG_NPP")) <> arg("DOG_NPP") Then Continue For
+                If arg("DOG_NPP") <> "" AndAlso arg("DOG_NPP") <> ChrW(0) AndAlso arg("DOG_NPP") <> "0" AndAlso Normal(Value(r, "DOG_NPP")) <> arg("DOG_NPP") Then Continue For
                 Dim toUk = Not TypeOf Cell(r, "PS_ID") Is DBNull AndAlso Normal(Cell(r, "PS_ID")) <> "0"
                 If (arg("TYPE") = "1" AndAlso Not toUk) OrElse (arg("TYPE") = "2" AndAlso toUk) Then Continue For
                 found.Add(Tuple.Create(0, r))

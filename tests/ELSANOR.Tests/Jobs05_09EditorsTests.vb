@@ -389,7 +389,12 @@ Public Class Jobs05_09EditorsTests
     <Fact>
     Public Sub ViewContract_ShowsItsMainInformationReport() ' 5.10, of a contract with a UK registered in the UK card
         Using jobs As New DocumentJobs(db)
-            Registered(jobs)
+            Dim ukRow = jobs.Rows("UK_SELECT", "@PS_ID", Registered(jobs)).Rows(0)
+            ' A payment under the UK (its card) and one on the contract itself, as the payment card sends it (no UK: DOG_ID, DOG_NPP).
+            Dim paid = {jobs.AddPayment("100", nPS:=CStr(ukRow("N_PS"))),
+                        jobs.Insert("OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", DBNull.Value, "@DOG_ID", ukRow("DOG_ID"), "@DOG_NPP", ukRow("DOG_NPP"),
+                                    "@NPP", 2, "@D_REFER", New Date(2024, 3, 5), "@DIRECTION", "1", "@KODOP", "10100", "@VALP", "840", "@SUMP", 50D, "@KODS", "840", "@PRIZ_138", "2")}
+            jobs.Messages.Clear()
             Dim frm = jobs.Open(Of FrmMDI_DOGOVOR)(MDI.MDIForm.Dogovor)
             Dim text = Viewed(jobs, Sub() frm.View())
             Assert.Empty(jobs.Messages)
@@ -405,6 +410,10 @@ Public Class Jobs05_09EditorsTests
             Assert.Equal("840", uk("KVALK_DOG"))
             Assert.Equal("1000", uk("SUMK_DOG"))
             Assert.Equal("31.12.2025", uk("D_END_DOG"))
+            ' «Информация о платежах» (DOGOVOR_SELECT_LIST_OPLATA, @DOG_NPP NULL: all): both payments.
+            Dim payments = text.Substring(text.IndexOf("--- Информация о платежах ---")).Split({vbCrLf}, StringSplitOptions.None).Skip(3).TakeWhile(Function(l) l <> "").ToList()
+            Dim opl = payments(0).Split({" | "}, StringSplitOptions.None).Select(Function(c) c.Trim()).ToList().IndexOf("OPL_ID")
+            Assert.Equal(paid.Select(Function(p) CStr(p)).OrderBy(Function(p) p), payments.Skip(1).Select(Function(l) l.Split({" | "}, StringSplitOptions.None)(opl).Trim()).OrderBy(Function(p) p))
         End Using
     End Sub
 
