@@ -392,6 +392,13 @@ Public Class SqlStore
                             rows = t.Rows.Where(Function(r) notices.Contains(Notice(r))).ToList()
                         End If
                     End If
+                    ' A delete by residents (a report window's marks, TUNER_REPORTS_DELETE_BY_RESIDENTS) removes the marks of
+                    ' @REPORT_NAME of @RESIDENT_ID, or with @GROUP_ID alone of the group's clients by the clients' list's group rule
+                    ' (RESIDENTS_SELECT in Filtered), whatever group a mark was saved under.
+                    If name.EndsWith("_DELETE_BY_RESIDENTS") Then
+                        Dim ofGroup = Filtered("RESIDENTS_SELECT", Function(r) True, passed)
+                        rows = t.Rows.Where(Function(r) Matches(r, passed, t) AndAlso ofGroup(r)).ToList()
+                    End If
                     For Each r In rows
                         Select Case verb
                             Case "UPDATE", "SET"

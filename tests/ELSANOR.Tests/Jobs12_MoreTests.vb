@@ -267,7 +267,7 @@ Public Class Jobs12_MoreTests
         Dim name = "ООО «Пролонгация " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
         Dim ids = NewClientWithUk(name, "12090001/1481/0000/2/1")
         ' Ending after and before the range, without prolongation, of another kind.
-        NewUk(ids(0), ids(2), name, "12090003/1481/0000/2/1", New Date(2027, 7, 4), "*")
+        Dim later = NewUk(ids(0), ids(2), name, "12090003/1481/0000/2/1", New Date(2027, 7, 4), "*")
         NewUk(ids(0), ids(2), name, "12090004/1481/0000/2/1", New Date(2026, 9, 7), "*")
         NewUk(ids(0), ids(2), name, "12090005/1481/0000/2/1", New Date(2026, 11, 20), DBNull.Value)
         NewUk(ids(0), ids(2), name, "12090006/1481/0000/1/1", New Date(2026, 11, 20), "*")
@@ -298,12 +298,26 @@ Public Class Jobs12_MoreTests
                     f.cmbGroups.SelectedIndex = f.cmbGroups.FindStringExact(group)
                     f.BtnFilter.PerformClick()
                     byGroup = f.gridPS.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("PS_ID").Value)).ToArray()
+                    ' Printed for all clients with every fitting UK ticked (the range now up to the later UK's end), then for the
+                    ' group with the later UK unticked.
+                    f.cmbGroups.SelectedIndex = 0
+                    f.tbD_END_PO.Text = "31.07.2027"
+                    f.BtnFilter.PerformClick()
+                    For Each r As DataGridViewRow In f.gridPS.Rows
+                        f.gridPS.ChooseRow(r.Index, True)
+                    Next
+                    f.btnPrint.PerformClick()
+                    f.cmbGroups.SelectedIndex = f.cmbGroups.FindStringExact(group)
+                    f.BtnFilter.PerformClick()
+                    f.gridPS.ChooseRow(f.gridPS.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PS_ID").Value) = later).Index, False)
+                    f.btnPrint.PerformClick()
                 End Sub)
                 Run(main, "mnuListUKToProlong_Click")
                 Assert.True(answers.Texts.Count = 0, String.Join(" | ", answers.Texts))
             End Using
             Assert.IsType(Of UK_PROLONG)(Jobs12_ToDoTests.ShownReport().ReportSource)
-            Assert.Equal({ids(1)}, ReportRows().Select(Function(r) CInt(r("PS_ID"))).ToArray())
+            ' The last report (the group's) keeps the UK ticked (PR_SELECT 1), not the one unticked.
+            Assert.Equal({ids(1)}, ReportRows().Where(Function(r) CInt(r("PR_SELECT")) = 1).Select(Function(r) CInt(r("PS_ID"))).ToArray())
         Finally
             Jobs12_ToDoTests.CloseViewers()
             CloseMainWindow()
