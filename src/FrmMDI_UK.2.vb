@@ -142,9 +142,10 @@ Partial Public Class FrmMDI_UK
             End If
 
             ' A PS_ID that matches no row leaves SelectedIndex at -1, which the next block
-            ' handles.
+            ' handles. Return (in Список, «Обновить») keeps the UK current before the reload.
             If type.HasFlag(RowSelect.Custom) _
-            Or type.HasFlag(RowSelect.Restore) Then .SelectedValue = If(psID, prevPS_ID)
+            Or type.HasFlag(RowSelect.Restore) _
+            Or type.HasFlag(RowSelect.Return) Then .SelectedValue = If(psID, prevPS_ID)
             If .SelectedIndex = -1 Then
                 If type.HasFlag(RowSelect.Deleted) Then
                     ' After a deletion the old position is kept, clamped to the last row. For

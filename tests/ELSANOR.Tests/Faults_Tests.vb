@@ -81,8 +81,9 @@ Public Class Faults_Tests
         End Try
     End Sub
 
-    ' 4.6 «Обновить информацию» keeps the client chosen in the main window current, and its contract К-2 (typed in the
-    ' contract card after К-1) current in «Контракты (договоры)».
+    ' 4.6 «Обновить информацию» keeps the client chosen in the main window current, its contract К-2 (typed in the
+    ' contract card after К-1) current in «Контракты (договоры)», and К-2's UK chosen in the main window's «Учтённые
+    ' контракты (договоры) и ПС» (its register closed).
     <Fact>
     Public Sub Refresh_KeepsTheChosenClient()
         NewClient("Обновление")
@@ -109,12 +110,20 @@ Public Class Faults_Tests
                     Assert.True(answers.Texts.Count = 1 AndAlso answers.Texts(0).Contains("добавлен"), String.Join(" | ", answers.Texts))
                 End Using
             Next
-            Dim k2 = CInt(Rows(db.ConnectionString(), "DOGOVOR_SELECT_LAST_NPP", "@RESIDENT_ID", chosen).Rows.Cast(Of DataRow).Single(Function(r) CStr(r("N_KONTR")) = "К-2")("DOG_ID"))
+            Dim made = Rows(db.ConnectionString(), "DOGOVOR_SELECT_LAST_NPP", "@RESIDENT_ID", chosen).Rows.Cast(Of DataRow).ToDictionary(Function(r) CStr(r("N_KONTR")))
+            Dim k2 = CInt(made("К-2")("DOG_ID"))
+            ' A UK on each contract as the UK card FrmUK_Contract saves it, listed by a first «Обновить».
+            Dim uks = {"К-1", "К-2"}.Select(Function(n, i) Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", chosen, "@NAMEB_OFORM", "АО «Банк»",
+                "@D_PS", #12/1/2026#, "@N_PS", "2612000" & (i + 1) & "/1481/0000/1/1", "@DOG_ID", made(n)("DOG_ID"), "@DOG_NPP", made(n)("DOG_NPP"))).ToArray()
+            Run(main, "toolActions_ItemClicked", main.toolActions, New ToolStripItemClickedEventArgs(main.btnRefresh))
+            main.cmbUK.SelectedValue = uks(1)
+            Run(main, "cmbUK_SelectionChangeCommitted")
             contracts.Table.SetCurrentRow(New BCCAS.Data.PrimaryKey From {{"DOG_ID", k2}})
             Assert.Equal(k2, MDI.CurrentID.DOG_ID)
             Run(main, "toolActions_ItemClicked", main.toolActions, New ToolStripItemClickedEventArgs(main.btnRefresh))
             Assert.Equal(chosen, MDI.CurrentID.RESIDENT_ID)
             Assert.Equal(k2, MDI.CurrentID.DOG_ID)
+            Assert.Equal(uks(1), MDI.CurrentID.PS_ID)
         Finally
             CloseMainWindow()
         End Try
