@@ -597,16 +597,18 @@ Public Class SqlStore
     ''' <summary>A row matches when every passed parameter that is a column of the table has its value (NULL, '', an id
     ''' of 0 and a contract's version DOG_NPP 0 match all; a list "*A*# *B*" any of its codes). @UID names the user who asks (one user signs in here), not a filter.
     ''' A row kept under a UK without a contract of its own (a PD of the 181-И card: PS_ID, DOG_ID NULL) is on its UK's
-    ''' contract: it matches @DOG_ID (and -1, no contract) by the UK's DOG_ID, @DOG_NPP by the UK's DOG_NPP.</summary>
+    ''' contract: it matches @DOG_ID (and -1, no contract) by the UK's DOG_ID, @DOG_NPP by the UK's DOG_NPP, also where its
+    ''' table keeps no DOG_ID column (an e-copy the e-copy card typed under a UK: PS_ID only).</summary>
     Private Function Matches(r As Dictionary(Of String, Object), passed As Dictionary(Of String, Object), t As Table) As Boolean
         For Each kv In passed
             If kv.Key.Equals("UID", StringComparison.OrdinalIgnoreCase) Then Continue For
             If TypeOf kv.Value Is DBNull OrElse kv.Value Is Nothing OrElse TdsType.ToText(kv.Value) = "" Then Continue For
             ' The net number 000 is the operator who sees every client's records.
             If kv.Key.Equals("NSET", StringComparison.OrdinalIgnoreCase) AndAlso TdsType.ToText(kv.Value).Trim() = "000" Then Continue For
-            If Not t.Columns.Contains(kv.Key, StringComparer.OrdinalIgnoreCase) Then Continue For
-            ' The row's contract is its own, else its UK's (Value: Joined).
-            Dim own = If({"DOG_ID", "DOG_NPP"}.Contains(kv.Key.ToUpperInvariant()), Value(r, kv.Key), Cell(r, kv.Key))
+            ' The row's contract is its own, else its UK's (Value: Joined), also in a table that keeps PS_ID but no contract.
+            Dim contract = {"DOG_ID", "DOG_NPP"}.Contains(kv.Key.ToUpperInvariant())
+            If Not t.Columns.Contains(kv.Key, StringComparer.OrdinalIgnoreCase) AndAlso Not (contract AndAlso t.Columns.Contains("PS_ID", StringComparer.OrdinalIgnoreCase)) Then Continue For
+            Dim own = If(contract, Value(r, kv.Key), Cell(r, kv.Key))
             ' @D_END passed with @D_BEG ends the period asked for (U4512_LIST_ESVT), not a UK's end date D_END.
             If kv.Key.Equals("D_END", StringComparison.OrdinalIgnoreCase) AndAlso passed.ContainsKey("D_BEG") Then Continue For
             ' An id of 0 is the report filters' «все» (keys start at 1): it matches all.

@@ -14,6 +14,14 @@ Public Class Jobs16_AcceptUkTests
         Return Tuple.Create(Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@TYPE", "U"), name)
     End Function
 
+    ''' <summary>The client's contracts К-(client)-1 and К-(client)-2, a UK registered on each: the two UK.</summary>
+    Friend Shared Function TwoContractsWithUk(connection As String, client As Integer, name As String) As Integer()
+        Return {1, 2}.Select(Function(n) Insert(connection, "UK_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@NAMER", name, "@N_PS", "2603000" & n & "/1481/0000/1/" & client,
+                                                "@D_PS", New Date(2026, 3, 2), "@PRIZ_138", "2", "@DOG_NPP", 1, "@DOG_ID",
+                                                Insert(connection, "DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", client, "@DOG_NPP", 1, "@VID_KONTR", "1",
+                                                       "@N_KONTR", "К-" & client & "-" & n, "@D_KONTR", New Date(2026, 1, 10)))).ToArray()
+    End Function
+
     ' 16.2 Mass change of UK information, prolongation (7.9): the chosen UK of the client gets the new end date and a
     ' change record keeping the former one; the other UK is left as it was; the protocol lists the one changed.
     <Fact>
@@ -121,7 +129,8 @@ Public Class Jobs16_AcceptUkTests
     End Sub
 
     ' 16.8 Mass change of the e-copy storage method: the chosen copy kept as a path is moved into the database (its
-    ' file's bytes under its name), the other stays a path, and the protocol reports the one done.
+    ' file's bytes under its name), the other stays a path, and the protocol reports the one done. The copies typed under
+    ' the UK of each of the client's two contracts: the first contract (UK «< все >») lists its UK's copy only.
     <Fact>
     Public Sub ChangeStorageMethod_MovesTheChosenCopyIntoTheDatabase()
         Dim client = NewClient("Копии")
@@ -131,8 +140,9 @@ Public Class Jobs16_AcceptUkTests
         For Each f In files
             IO.File.WriteAllText(f, IO.Path.GetFileNameWithoutExtension(f))
         Next
-        Dim copies = files.Select(Function(f) Insert(db.ConnectionString(), "GRAFIC_FILES_INSERT", "@FILES_ID", "@RESIDENT_ID", client.Item1, "@TYPE_DOC", "RESIDENTS",
-                                                     "@TYPE_SAVE", 1, "@PATH", f, "@NAME_FILE", DBNull.Value, "@EXTENSION", "TXT", "@NAME_DOC", "Устав")).ToArray()
+        Dim uk = TwoContractsWithUk(db.ConnectionString(), client.Item1, client.Item2)
+        Dim copies = files.Select(Function(f, i) Insert(db.ConnectionString(), "GRAFIC_FILES_INSERT", "@FILES_ID", "@RESIDENT_ID", client.Item1, "@TYPE_DOC", "PS", "@PS_ID", uk(i),
+                                                        "@TYPE_SAVE", 1, "@PATH", f, "@NAME_FILE", DBNull.Value, "@EXTENSION", "TXT", "@NAME_DOC", "Устав")).ToArray()
         Dim protocols = gPathProtokol
         Dim main = MainWindow()
         Try
@@ -142,9 +152,12 @@ Public Class Jobs16_AcceptUkTests
                     Sub(f)
                         f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(client.Item2)
                         Run(f, "BtnFilter_Click")
+                        Assert.Equal(2, DirectCast(f.GridPrintDoc.DataSource, DataSet).Tables(0).Rows.Count)
+                        f.cmbDOGOVOR.SelectedIndex = f.cmbDOGOVOR.FindString("Контракт № К-" & client.Item1 & "-1 ")
+                        Run(f, "BtnFilter_Click")
                         Dim grid = DirectCast(f.GridPrintDoc.DataSource, DataSet).Tables(0)
-                        Assert.Equal(2, grid.Rows.Count)
-                        f.GridPrintDoc.Item(grid.Rows.IndexOf(grid.Select("FILES_ID = " & copies(0)).Single()), 3) = True
+                        Assert.Equal({copies(0)}, grid.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("FILES_ID"))))
+                        f.GridPrintDoc.Item(0, 3) = True
                         Run(f, "btnPrint_Click")
                     End Sub)
                 Run(main, "mnuChangeTypeSaveGraficFiles_Click")

@@ -17,14 +17,18 @@ Public Class Jobs16_LoadPrintTests
                                    "@INN", inn, "@TYPE", "U"), name)
     End Function
 
-    ' 16.21 Stream printing of electronic copies to a folder: the client's copy kept in the database is written there
-    ' under its own file name.
+    ' 16.21 Stream printing of electronic copies to a folder: the copy kept in the database is written there under its
+    ' own file name. The copies typed under the UK of each of the client's two contracts: the first contract (UK «< все >»)
+    ' prints its UK's copy only.
     <Fact>
     Public Sub StreamPrintECopies_WritesTheChosenCopyToTheFolder()
         Dim client = NewClient("Копии", "7701000021")
         Dim content = Text.Encoding.UTF8.GetBytes("скан устава " & client.Item2)
-        Insert(db.ConnectionString(), "GRAFIC_FILES_INSERT", "@FILES_ID", "@RESIDENT_ID", client.Item1, "@TYPE_DOC", "RESIDENTS",
-               "@TYPE_SAVE", 2, "@NAME_FILE", "ustav.txt", "@PIC", content, "@EXTENSION", "TXT", "@NAME_DOC", "Устав")
+        Dim uk = Jobs16_AcceptUkTests.TwoContractsWithUk(db.ConnectionString(), client.Item1, client.Item2)
+        For Each n In {0, 1}
+            Insert(db.ConnectionString(), "GRAFIC_FILES_INSERT", "@FILES_ID", "@RESIDENT_ID", client.Item1, "@TYPE_DOC", "PS", "@PS_ID", uk(n),
+                   "@TYPE_SAVE", 2, "@NAME_FILE", {"ustav.txt", "ustav2.txt"}(n), "@PIC", content, "@EXTENSION", "TXT", "@NAME_DOC", "Устав")
+        Next
         Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "ecopies_" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(folder)
         Dim main = MainWindow()
@@ -35,6 +39,7 @@ Public Class Jobs16_LoadPrintTests
                 answers.Answer(Of FrmStreamPrintGRAFIC_FILES)(
                     Sub(f)
                         f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(client.Item2)
+                        f.cmbDOGOVOR.SelectedIndex = f.cmbDOGOVOR.FindString("Контракт № К-" & client.Item1 & "-1 ")
                         f.BtnFilter.PerformClick()
                         f.btnSelectAll.PerformClick()
                         f.tbPathToFile.Text = folder
@@ -45,6 +50,7 @@ Public Class Jobs16_LoadPrintTests
                 Assert.Contains(answers.Texts, Function(t) t.Contains("Печать документов выполнена"))
             End Using
             Assert.Equal(content, IO.File.ReadAllBytes(IO.Path.Combine(folder, "ustav.txt")))
+            Assert.False(IO.File.Exists(IO.Path.Combine(folder, "ustav2.txt")))
         Finally
             gPathProtokol = protocols
             CloseMainWindow()
