@@ -105,18 +105,15 @@ Public Class Jobs16_MoreTests
         Dim client = NewClient("Отмена")
         Dim otherName As String = Nothing
         Dim others = NewContractWithPdAndPayment("Отмена", otherName)
-        Dim onUk = Function(k As Integer) As Integer()
-                       Dim dog = Insert(db.ConnectionString(), "DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", client.Item1, "@DOG_NPP", 1, "@VID_KONTR", "1",
-                                        "@N_KONTR", "К-" & k & "-" & client.Item1, "@D_KONTR", New Date(2026, 1, 10))
-                       Dim uk = Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", client.Item1, "@N_PS", "2601026" & k & "/1000/0000/1/1",
-                                       "@D_PS", New Date(2026, 1, 15), "@DOG_ID", dog, "@DOG_NPP", 1)
+        Dim uks = Jobs16_AcceptUkTests.TwoContractsWithUk(db.ConnectionString(), client.Item1, client.Item2)
+        Dim onUk = Function(uk As Integer) As Integer()
                        Dim pd = Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@PD_ID", "@RESIDENT_ID", client.Item1, "@PS_ID", uk, "@DOG_ID", DBNull.Value,
                                        "@KODD", "01_3", "@D_DOC", New Date(2026, 2, 1), "@VALK", "840", "@SUMK", 300D, "@PRIZ_138", "2")
                        Dim paid = Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client.Item1, "@PS_ID", uk, "@DOG_ID", DBNull.Value,
                                          "@DIRECTION", "1", "@KODOP", "10100", "@D_REFER", New Date(2026, 1, 20), "@VALK", "840", "@SUMK", 500D, "@PRIZ_138", "2")
                        Return {client.Item1, pd, paid}
                    End Function
-        Dim k1 = onUk(1), k2 = onUk(2)
+        Dim k1 = onUk(uks(0)), k2 = onUk(uks(1))
         For Each d In {k1, k2, others}
             Rows(db.ConnectionString(), "OPLATA_SPR_CONFIRM_RASPRED", "@RESIDENT_ID", d(0), "@OPL_ID", d(2), "@PD_ID", d(1), "@SUMK", 100D, "@RC", 0)
         Next
@@ -133,7 +130,7 @@ Public Class Jobs16_MoreTests
                         Run(f, "btnRun_Click")
                         outOfRange = {linked(k1), linked(k2)}
                         f.tbBEG.Text = "" : f.tbEND.Text = ""
-                        f.cmbDogovor.SelectedIndex = f.cmbDogovor.FindString("Контракт № К-1-" & client.Item1 & " ")
+                        f.cmbDogovor.SelectedIndex = f.cmbDogovor.FindString("Контракт № К-" & client.Item1 & "-1 ")
                         Run(f, "btnRun_Click")
                     End Sub)
                 Run(main, "mnuCancelRaspredAll_Click")
