@@ -68,7 +68,8 @@ Partial Public Class FrmMDI_GROUPS : Implements IMDI
 
             ' With no group id given, the previous value is used. An empty previous selection
             ' gives -1, the id of the standard group, so that group is picked if it is listed.
-            If type.HasFlag(RowSelect.First) Or type.HasFlag(RowSelect.Key) Then
+            ' Return (in Список, «Обновить») keeps the group current before the reload.
+            If type.HasFlag(RowSelect.First) Or type.HasFlag(RowSelect.Key) Or type.HasFlag(RowSelect.Return) Then
                 .SelectedValue = If(groupID, groupId_old)
             End If
             ' If the key was not found, SameIndex clamps the old index into range, e.g. old index

@@ -81,17 +81,25 @@ Public Class Faults_Tests
         End Try
     End Sub
 
-    ' 4.6 «Обновить информацию» keeps the client chosen in the main window current, its contract К-2 (typed in the
-    ' contract card after К-1) current in «Контракты (договоры)», and К-2's UK chosen in the main window's «Учтённые
-    ' контракты (договоры) и ПС» (its register closed).
+    ' 4.6 «Обновить информацию» keeps the client group and the client chosen in the main window current (the groups
+    ' register closed), its contract К-2 (typed in the contract card after К-1) current in «Контракты (договоры)», and
+    ' К-2's UK chosen in the main window's «Учтённые контракты (договоры) и ПС» (its register closed).
     <Fact>
     Public Sub Refresh_KeepsTheChosenClient()
-        NewClient("Обновление")
+        Dim other = NewClient("Обновление").Item1
         Dim chosen = NewClient("Обновление").Item1
         Insert(db.ConnectionString(), "IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", chosen, "@NAMEP", "Lieferant GmbH", "@KODS", "276", "@TYPE", "1")
+        ' The two clients' group as the group editor (FrmEDIT_GROUP) saves it.
+        Dim group = Insert(db.ConnectionString(), "RESIDENTS_GROUP_INSERT", "@GROUP_ID", "@UID", BCCAS.Current.User.UID, "@GROUP_NAME", "Обновление " & chosen,
+                           "@GROUP_DESCRIPTION", DBNull.Value, "@GROUP_PUBLIC", 1, "@GROUP_CONTROL", 0, "@GROUP_RESIDENTS", 0)
+        For Each client In {other, chosen}
+            Rows(db.ConnectionString(), "RESIDENTS_GROUPS_INSERT", "@GROUP_ID", group, "@RESIDENT_ID", client)
+        Next
         Dim main = MainWindow()
         Try
             ShowMain(main)
+            main.cmbGroups.SelectedValue = group
+            Run(main, "cmbGroups_SelectionChangeCommitted")
             Choose(main, chosen)
             Run(main, "mnuDogovor_Click")
             Dim contracts = DirectCast(main.GetMDIForm(MDI.MDIForm.Dogovor), FrmMDI_DOGOVOR)
@@ -121,6 +129,7 @@ Public Class Faults_Tests
             contracts.Table.SetCurrentRow(New BCCAS.Data.PrimaryKey From {{"DOG_ID", k2}})
             Assert.Equal(k2, MDI.CurrentID.DOG_ID)
             Run(main, "toolActions_ItemClicked", main.toolActions, New ToolStripItemClickedEventArgs(main.btnRefresh))
+            Assert.Equal(group, CInt(main.cmbGroups.SelectedValue))
             Assert.Equal(chosen, MDI.CurrentID.RESIDENT_ID)
             Assert.Equal(k2, MDI.CurrentID.DOG_ID)
             Assert.Equal(uks(1), MDI.CurrentID.PS_ID)
