@@ -605,17 +605,21 @@ Public Class SqlStore
     ''' of 0 and a contract's version DOG_NPP 0 match all; a list "*A*# *B*" any of its codes). @UID names the user who asks (one user signs in here), not a filter.
     ''' A row kept under a UK without a contract of its own (a PD of the 181-И card: PS_ID, DOG_ID NULL) is on its UK's
     ''' contract: it matches @DOG_ID (and -1, no contract) by the UK's DOG_ID, @DOG_NPP by the UK's DOG_NPP, also where its
-    ''' table keeps no DOG_ID column (an e-copy the e-copy card typed under a UK: PS_ID only).</summary>
+    ''' table keeps no DOG_ID column (an e-copy the e-copy card typed under a UK: PS_ID only). A row kept by its document's
+    ''' id without a UK or contract of its own (an e-copy of a payment: OPL_ID only; of a PD: PD_ID; of an operation: VO_ID)
+    ''' is on its document's UK and contract: it matches @PS_ID, @DOG_ID, @DOG_NPP as the document answers them.</summary>
     Private Function Matches(r As Dictionary(Of String, Object), passed As Dictionary(Of String, Object), t As Table) As Boolean
         For Each kv In passed
             If kv.Key.Equals("UID", StringComparison.OrdinalIgnoreCase) Then Continue For
             If TypeOf kv.Value Is DBNull OrElse kv.Value Is Nothing OrElse TdsType.ToText(kv.Value) = "" Then Continue For
             ' The net number 000 is the operator who sees every client's records.
             If kv.Key.Equals("NSET", StringComparison.OrdinalIgnoreCase) AndAlso TdsType.ToText(kv.Value).Trim() = "000" Then Continue For
-            ' The row's contract is its own, else its UK's (Value: Joined), also in a table that keeps PS_ID but no contract.
+            ' The row's contract is its own, else its UK's (Value: Joined), also in a table that keeps PS_ID but no contract; a
+            ' row kept by its document's id answers its document's UK and contract.
             Dim contract = {"DOG_ID", "DOG_NPP"}.Contains(kv.Key.ToUpperInvariant())
-            If Not t.Columns.Contains(kv.Key, StringComparer.OrdinalIgnoreCase) AndAlso Not (contract AndAlso t.Columns.Contains("PS_ID", StringComparer.OrdinalIgnoreCase)) Then Continue For
-            Dim own = If(contract, Value(r, kv.Key), Cell(r, kv.Key))
+            Dim document = If(contract OrElse kv.Key.Equals("PS_ID", StringComparison.OrdinalIgnoreCase), DocumentOf(r, t), Nothing)
+            If Not t.Columns.Contains(kv.Key, StringComparer.OrdinalIgnoreCase) AndAlso Not (contract AndAlso t.Columns.Contains("PS_ID", StringComparer.OrdinalIgnoreCase)) AndAlso document Is Nothing Then Continue For
+            Dim own = If(document IsNot Nothing, Value(document, kv.Key), If(contract, Value(r, kv.Key), Cell(r, kv.Key)))
             ' @D_END passed with @D_BEG ends the period asked for (U4512_LIST_ESVT), not a UK's end date D_END.
             If kv.Key.Equals("D_END", StringComparison.OrdinalIgnoreCase) AndAlso passed.ContainsKey("D_BEG") Then Continue For
             ' An id of 0 is the report filters' «все» (keys start at 1): it matches all.
@@ -635,6 +639,19 @@ Public Class SqlStore
             If Normal(own) <> Normal(kv.Value) Then Return False
         Next
         Return True
+    End Function
+
+    ''' <summary>The document (payment, PD, operation) a row of another table is kept by (OPL_ID, PD_ID, VO_ID) where the
+    ''' row keeps no UK or contract of its own (PS_ID, DOG_ID); else Nothing.</summary>
+    Private Function DocumentOf(r As Dictionary(Of String, Object), t As Table) As Dictionary(Of String, Object)
+        If Not TypeOf Cell(r, "PS_ID") Is DBNull OrElse Not TypeOf Cell(r, "DOG_ID") Is DBNull Then Return Nothing
+        Dim documents = {Tuple.Create("OPL_ID", "OPLATA"), Tuple.Create("PD_ID", "SPR_CONFIRM"), Tuple.Create("VO_ID", "SPR_VAL_OPR")}
+        If documents.Any(Function(d) tables.ContainsKey(d.Item2) AndAlso tables(d.Item2) Is t) Then Return Nothing
+        For Each d In documents.Where(Function(x) Not TypeOf Cell(r, x.Item1) Is DBNull AndAlso tables.ContainsKey(x.Item2))
+            Dim found = tables(d.Item2).Rows.FirstOrDefault(Function(x) Normal(Cell(x, d.Item1)) = Normal(Cell(r, d.Item1)))
+            If found IsNot Nothing Then Return found
+        Next
+        Return Nothing
     End Function
 
     ''' <summary>The row of the passed key; without a known key, the row of every passed *_ID.</summary>

@@ -22,6 +22,18 @@ Public Class Jobs16_AcceptUkTests
                                                        "@N_KONTR", "К-" & client & "-" & n, "@D_KONTR", New Date(2026, 1, 10)))).ToArray()
     End Function
 
+    ''' <summary>A payment under the first UK and a PD under the second, as their cards save them, and an e-copy of each as
+    ''' the e-copy card types it (TYPE_DOC OPLATA with OPL_ID only, SPR_CONFIRM with PD_ID only), kept as stored(i) says:
+    ''' the two copies.</summary>
+    Friend Shared Function DocumentCopies(connection As String, client As Integer, uk As Integer(), stored As Func(Of Integer, Object())) As Integer()
+        Dim payment = Insert(connection, "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@PS_ID", uk(0), "@NPP", 1, "@DIRECTION", 1, "@KODOP", "11100", "@VALP", "840",
+                             "@SUMP", 50D, "@D_PLAT", New Date(2026, 3, 4), "@N_PLAT", "ПП-" & client, "@D_REFER", New Date(2026, 3, 4), "@N_REFER", "REF-" & client, "@PRIZ_138", "2")
+        Dim pd = Insert(connection, "SPR_CONFIRM_INSERT", "@PD_ID", "@RESIDENT_ID", client, "@PS_ID", uk(1), "@SPR_ID", 1, "@NPP", 1, "@KODD", "01_3", "@D_PRED", New Date(2026, 3, 5),
+                        "@D_DOC", New Date(2026, 3, 3), "@N_GTD", "10130010/030326/" & client, "@VALP", "840", "@SUMP", 70D, "@DOG_ID", DBNull.Value, "@DOG_NPP", DBNull.Value, "@PRIZ_138", "2")
+        Return {Tuple.Create("OPLATA", "@OPL_ID", payment), Tuple.Create("SPR_CONFIRM", "@PD_ID", pd)}.Select(
+            Function(d, i) Insert(connection, "GRAFIC_FILES_INSERT", "@FILES_ID", New Object() {"@RESIDENT_ID", client, "@TYPE_DOC", d.Item1, d.Item2, d.Item3}.Concat(stored(i)).ToArray())).ToArray()
+    End Function
+
     ' 16.2 Mass change of UK information, prolongation (7.9): the chosen UK of the client gets the new end date and a
     ' change record keeping the former one; the other UK is left as it was; the protocol lists the one changed.
     <Fact>
@@ -130,19 +142,21 @@ Public Class Jobs16_AcceptUkTests
 
     ' 16.8 Mass change of the e-copy storage method: the chosen copy kept as a path is moved into the database (its
     ' file's bytes under its name), the other stays a path, and the protocol reports the one done. The copies typed under
-    ' the UK of each of the client's two contracts: the first contract (UK «< все >») lists its UK's copy only.
+    ' the UK of each of the client's two contracts, and for a payment under the first UK and a PD under the second: each
+    ' contract (UK «< все >») lists its UK's copy and its document's only.
     <Fact>
     Public Sub ChangeStorageMethod_MovesTheChosenCopyIntoTheDatabase()
         Dim client = NewClient("Копии")
         Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "ecd_" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(folder)
-        Dim files = {"устав.txt", "договор.txt"}.Select(Function(n) IO.Path.Combine(folder, n)).ToArray()
+        Dim files = {"устав.txt", "договор.txt", "платёж.txt", "дт.txt"}.Select(Function(n) IO.Path.Combine(folder, n)).ToArray()
         For Each f In files
             IO.File.WriteAllText(f, IO.Path.GetFileNameWithoutExtension(f))
         Next
         Dim uk = TwoContractsWithUk(db.ConnectionString(), client.Item1, client.Item2)
-        Dim copies = files.Select(Function(f, i) Insert(db.ConnectionString(), "GRAFIC_FILES_INSERT", "@FILES_ID", "@RESIDENT_ID", client.Item1, "@TYPE_DOC", "PS", "@PS_ID", uk(i),
+        Dim copies = files.Take(2).Select(Function(f, i) Insert(db.ConnectionString(), "GRAFIC_FILES_INSERT", "@FILES_ID", "@RESIDENT_ID", client.Item1, "@TYPE_DOC", "PS", "@PS_ID", uk(i),
                                                         "@TYPE_SAVE", 1, "@PATH", f, "@NAME_FILE", DBNull.Value, "@EXTENSION", "TXT", "@NAME_DOC", "Устав")).ToArray()
+        Dim documents = DocumentCopies(db.ConnectionString(), client.Item1, uk, Function(i) {"@TYPE_SAVE", 1, "@PATH", files(2 + i), "@NAME_FILE", DBNull.Value, "@EXTENSION", "TXT", "@NAME_DOC", "Платёж"})
         Dim protocols = gPathProtokol
         Dim main = MainWindow()
         Try
@@ -152,11 +166,14 @@ Public Class Jobs16_AcceptUkTests
                     Sub(f)
                         f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(client.Item2)
                         Run(f, "BtnFilter_Click")
-                        Assert.Equal(2, DirectCast(f.GridPrintDoc.DataSource, DataSet).Tables(0).Rows.Count)
+                        Assert.Equal(4, DirectCast(f.GridPrintDoc.DataSource, DataSet).Tables(0).Rows.Count)
+                        f.cmbDOGOVOR.SelectedIndex = f.cmbDOGOVOR.FindString("Контракт № К-" & client.Item1 & "-2 ")
+                        Run(f, "BtnFilter_Click")
+                        Assert.Equal({copies(1), documents(1)}, DirectCast(f.GridPrintDoc.DataSource, DataSet).Tables(0).Rows.Cast(Of DataRow).Select(Function(r) CInt(r("FILES_ID"))))
                         f.cmbDOGOVOR.SelectedIndex = f.cmbDOGOVOR.FindString("Контракт № К-" & client.Item1 & "-1 ")
                         Run(f, "BtnFilter_Click")
                         Dim grid = DirectCast(f.GridPrintDoc.DataSource, DataSet).Tables(0)
-                        Assert.Equal({copies(0)}, grid.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("FILES_ID"))))
+                        Assert.Equal({copies(0), documents(0)}, grid.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("FILES_ID"))))
                         f.GridPrintDoc.Item(0, 3) = True
                         Run(f, "btnPrint_Click")
                     End Sub)

@@ -18,8 +18,8 @@ Public Class Jobs16_LoadPrintTests
     End Function
 
     ' 16.21 Stream printing of electronic copies to a folder: the copy kept in the database is written there under its
-    ' own file name. The copies typed under the UK of each of the client's two contracts: the first contract (UK «< все >»)
-    ' prints its UK's copy only.
+    ' own file name. The copies typed under the UK of each of the client's two contracts, and for a payment under the first
+    ' UK and a PD under the second: the first contract (UK «< все >») prints its UK's copy and its payment's only.
     <Fact>
     Public Sub StreamPrintECopies_WritesTheChosenCopyToTheFolder()
         Dim client = NewClient("Копии", "7701000021")
@@ -29,6 +29,8 @@ Public Class Jobs16_LoadPrintTests
             Insert(db.ConnectionString(), "GRAFIC_FILES_INSERT", "@FILES_ID", "@RESIDENT_ID", client.Item1, "@TYPE_DOC", "PS", "@PS_ID", uk(n),
                    "@TYPE_SAVE", 2, "@NAME_FILE", {"ustav.txt", "ustav2.txt"}(n), "@PIC", content, "@EXTENSION", "TXT", "@NAME_DOC", "Устав")
         Next
+        Jobs16_AcceptUkTests.DocumentCopies(db.ConnectionString(), client.Item1, uk, Function(i) {"@TYPE_SAVE", 2, "@NAME_FILE", {"opl.txt", "pd.txt"}(i), "@PIC", content,
+                                                                                                  "@EXTENSION", "TXT", "@NAME_DOC", "Платёж"})
         Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "ecopies_" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(folder)
         Dim main = MainWindow()
@@ -46,11 +48,13 @@ Public Class Jobs16_LoadPrintTests
                         f.btnPrint.PerformClick()
                     End Sub)
                 Run(main, "mnuStreamingPrintGraficFiles_Click")
-                Assert.Contains(answers.Texts, Function(t) t.Contains("Выбрано 1 графических образов"))
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Выбрано 2 графических образов"))
                 Assert.Contains(answers.Texts, Function(t) t.Contains("Печать документов выполнена"))
             End Using
             Assert.Equal(content, IO.File.ReadAllBytes(IO.Path.Combine(folder, "ustav.txt")))
             Assert.False(IO.File.Exists(IO.Path.Combine(folder, "ustav2.txt")))
+            Assert.Equal(content, IO.File.ReadAllBytes(IO.Path.Combine(folder, "opl.txt")))
+            Assert.False(IO.File.Exists(IO.Path.Combine(folder, "pd.txt")))
         Finally
             gPathProtokol = protocols
             CloseMainWindow()
