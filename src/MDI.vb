@@ -370,11 +370,11 @@ Public Module MDI
 
     ''' <summary>
     ''' A column of the current row of the groups, clients or UK list: from the list window when it is
-    ''' open, else from the main window's combo of that list.
+    ''' open and filled (not while it loads), else from the main window's combo of that list.
     ''' </summary>
     Private Function MainListValue(form As MDIForm, column As String) As Object
         Dim grid = ListGrid(form)
-        Return If(grid IsNot Nothing, RowValue(grid, column), ComboValue(MainCombo(form), column))
+        Return If(grid IsNot Nothing AndAlso grid.DataSource IsNot Nothing, RowValue(grid, column), ComboValue(MainCombo(form), column))
     End Function
 
     Private Function Text(value As Object) As String

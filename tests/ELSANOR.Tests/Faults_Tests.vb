@@ -82,7 +82,7 @@ Public Class Faults_Tests
     End Sub
 
     ' 4.6 «Обновить информацию» keeps the client group and the client chosen in the main window current (the groups
-    ' register closed), its contract К-2 (typed in the contract card after К-1) current in «Контракты (договоры)», and
+    ' register closed, then opened on that group), its contract К-2 (typed in the contract card after К-1) current in «Контракты (договоры)», and
     ' К-2's UK chosen in the main window's «Учтённые контракты (договоры) и ПС» (its register closed).
     <Fact>
     Public Sub Refresh_KeepsTheChosenClient()
@@ -132,6 +132,12 @@ Public Class Faults_Tests
             Assert.Equal(group, CInt(main.cmbGroups.SelectedValue))
             Assert.Equal(chosen, MDI.CurrentID.RESIDENT_ID)
             Assert.Equal(k2, MDI.CurrentID.DOG_ID)
+            Assert.Equal(uks(1), MDI.CurrentID.PS_ID)
+            ' Клиенты Банка → Группы opens on the main window's group, and «Обновить» keeps it with the register open.
+            Run(main, "mnuGroups_Click")
+            Assert.Equal(group, MDI.CurrentID.GROUP_ID)
+            Run(main, "toolActions_ItemClicked", main.toolActions, New ToolStripItemClickedEventArgs(main.btnRefresh))
+            Assert.Equal(group, CInt(main.cmbGroups.SelectedValue))
             Assert.Equal(uks(1), MDI.CurrentID.PS_ID)
         Finally
             CloseMainWindow()
