@@ -459,7 +459,12 @@ Public Class SqlStore
                     Next
                 End If
             End If
-            If (name = "U4512_LIST_ECVT" OrElse name = "U4512_LIST_ECKR") AndAlso res.Sets.Count > 0 Then CopyExtensions(res.Sets(0))
+            If (name = "U4512_LIST_ECVT" OrElse name = "U4512_LIST_ECKR") AndAlso res.Sets.Count > 0 Then
+                CopyExtensions(res.Sets(0))
+                ' The program names each copy's file by its UK's number (N_PS): a copy of no UK is not listed.
+                Dim nPs = res.Sets(0).Columns.IndexOf("N_PS")
+                If nPs >= 0 Then res.Sets(0).Rows.RemoveAll(Function(x) TypeOf x(nPs) Is DBNull)
+            End If
             ' A 173-FZ warning's D_OZHID_WORK is the working day after its expected date (D_OZHID=D_END in procedures.tsv).
             If name.StartsWith("CRP_WARNING_173_19_1_") AndAlso selected IsNot Nothing Then
                 For Each row In res.Sets(0).Rows.Where(Function(x) TypeOf x(res.Sets(0).Columns.IndexOf("D_OZHID")) Is Date)
@@ -2812,7 +2817,7 @@ Public Class SqlStore
 
     ''' <summary>A column a row does not keep that the selecting procedures join: names by code (types of clients, of
     ''' counterparties and of accounts, countries, currencies, the client's residence), the row's short name for lists, the
-    ''' counterparty's name (a contract's too: IN_PART_NAMEP) and country, a UK's contract columns, the UK's and the client's columns of their records, a violation's UK (SPR_PS_ID) and match to an e-copy (GF_FILES_ID_INFO), a group's number of clients (RESIDENTS_COUNT), the last version of a contract (LAST_DOG_NPP) and
+    ''' counterparty's name (a contract's too: IN_PART_NAMEP) and country, a UK's contract columns, the UK's and the client's columns of their records (the UK's of a row kept by its document: its document's), a violation's UK (SPR_PS_ID) and match to an e-copy (GF_FILES_ID_INFO), a group's number of clients (RESIDENTS_COUNT), the last version of a contract (LAST_DOG_NPP) and
     ''' whether its kind is a contract's (IS_CONTRACT: 1, a credit agreement's 0; a UK's from its contract, else from the
     ''' kind digit of its number); any other is NULL (RC 0, messages empty).</summary>
     Private Function Joined(column As String, r As Dictionary(Of String, Object)) As Object
@@ -2914,6 +2919,13 @@ Public Class SqlStore
         If uk IsNot Nothing AndAlso uk IsNot r Then
             If UkColumns.Contains(column.ToUpperInvariant()) Then Return Cell(uk, column)
             If TypeOf Cell(r, "DOG_ID") Is DBNull AndAlso Not (column.ToUpperInvariant() = "SUMK" AndAlso r.ContainsKey(column)) AndAlso (ContractColumns.Contains(column.ToUpperInvariant()) OrElse {"DOG_ID", "DOG_NPP"}.Contains(column.ToUpperInvariant())) Then Return Value(uk, column)
+        End If
+        ' A row kept by its document (an e-copy typed for a payment or a PD: OPL_ID, PD_ID only) answers its document's
+        ' UK's number and date, as it matches that UK (DocumentOf).
+        If uk Is Nothing AndAlso UkColumns.Contains(column.ToUpperInvariant()) AndAlso TypeOf Cell(r, "PS_ID") Is DBNull Then
+            Dim own = tables.Values.FirstOrDefault(Function(x) x.Rows.Contains(r))
+            Dim document = If(own Is Nothing, Nothing, DocumentOf(r, own))
+            If document IsNot Nothing Then Return Value(document, column)
         End If
         ' A row that refers to a PD (PD_ID) and keeps no such column answers the PD's certificate and document.
         If PdColumns.Contains(column.ToUpperInvariant()) AndAlso Not r.ContainsKey(column) AndAlso Not TypeOf Cell(r, "PD_ID") Is DBNull AndAlso tables.ContainsKey("SPR_CONFIRM") Then
@@ -3206,7 +3218,7 @@ Public Class SqlStore
     End Function
 
     ''' <summary>U4512_LIST_ECVT and U4512_LIST_ECKR: an e-copy's DOCUMENT_EXT is the extension its card gave (EXTENSION), else
-    ''' that of its file's name or path, without the dot (NULL: none).</summary>
+    ''' that of its file's name or path, without the dot (NULL: none). (Their rows without a UK number, N_PS, the caller drops.)</summary>
     Private Shared Sub CopyExtensions(rs As ResultSet)
         Dim ext = rs.Columns.IndexOf("DOCUMENT_EXT")
         Dim from = {"EXTENSION", "NAME_FILE", "PATH"}.Select(Function(c) rs.Columns.IndexOf(c)).ToArray()

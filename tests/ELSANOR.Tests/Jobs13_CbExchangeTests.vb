@@ -239,6 +239,18 @@ Public Class Jobs13_CbExchangeTests
         Dim filesID = Insert(db.ConnectionString(), "GRAFIC_FILES_INSERT", "@FILES_ID", "@RESIDENT_ID", client, "@TYPE_DOC", "PS", "@PS_ID", psID,
                              "@TYPE_SAVE", 2, "@PATH", DBNull.Value, "@NAME_FILE", "contract.pdf", "@PIC", pdf, "@EXTENSION", "PDF", "@NAME_DOC", "Контракт",
                              "@DOCUMENT_NUMBER", "K-1", "@DOCUMENT_DATE", New Date(2024, 1, 15), "@DOCUMENT_PART_NUMBER", 1, "@UID", BCCAS.Current.User.UID)
+        ' A payment under the UK and one of no UK, each with its e-copy as the e-copy card types it (TYPE_DOC OPLATA, OPL_ID
+        ' only): the first is formed under its UK's number, the second (no UK number to name its file by) is not listed.
+        Dim paymentPdf = Text.Encoding.ASCII.GetBytes("%PDF-1.4 copy of the payment")
+        Dim payments = {psID, 0}.Select(Function(uk, i) Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID",
+            New Object() {"@RESIDENT_ID", client, "@NPP", i + 1, "@DIRECTION", 1, "@KODOP", "11100", "@VALP", "840", "@SUMP", 50D, "@D_PLAT", New Date(2024, 2, 10),
+                          "@N_PLAT", "ПП-" & (i + 1), "@D_REFER", New Date(2024, 2, 10), "@N_REFER", "REF-" & (i + 1), "@PRIZ_138", "2"}.
+            Concat(If(uk = 0, New Object() {}, {"@PS_ID", uk})).ToArray())).ToArray()
+        For i = 0 To 1
+            Insert(db.ConnectionString(), "GRAFIC_FILES_INSERT", "@FILES_ID", "@RESIDENT_ID", client, "@TYPE_DOC", "OPLATA", "@OPL_ID", payments(i),
+                   "@TYPE_SAVE", 2, "@PATH", DBNull.Value, "@NAME_FILE", "payment.pdf", "@PIC", paymentPdf, "@EXTENSION", "PDF", "@NAME_DOC", "Платёж",
+                   "@DOCUMENT_NUMBER", "P-" & (i + 1), "@DOCUMENT_DATE", New Date(2024, 2, 10 + i), "@DOCUMENT_PART_NUMBER", 1, "@UID", BCCAS.Current.User.UID)
+        Next
         Dim folder = NewFolder(), protocols = NewFolder()
         Dim main = MainWindow()
         Dim keptProtocols = Common.gPathProtokol
@@ -263,6 +275,9 @@ Public Class Jobs13_CbExchangeTests
         End Try
         Dim name = VK.MakeECFileName(nPs, "0000", "20240115", "000001", "PDF")
         Assert.Equal(pdf, File.ReadAllBytes(Path.Combine(folder, name)))
+        Dim paymentName = VK.MakeECFileName(nPs, "0001", "20240210", "000001", "PDF")
+        Assert.Equal(paymentPdf, File.ReadAllBytes(Path.Combine(folder, paymentName)))
+        Assert.Equal({name, paymentName}.OrderBy(Function(x) x), Directory.GetFiles(folder).Select(Function(x) Path.GetFileName(x)).OrderBy(Function(x) x))
         Dim copy = Rows(db.ConnectionString(), "GRAFIC_FILES_SELECT_BY_ID", "@RESIDENT_ID", client, "@FILES_ID", filesID).Rows(0)
         Assert.Equal(name, CStr(copy("EC4512U")))
         Assert.Contains(name, File.ReadAllText(Directory.GetFiles(protocols, "ECVT*.txt").Single(), Text.Encoding.Default))
