@@ -622,7 +622,7 @@ Public Class SqlStore
             ' The row's contract is its own, else its UK's (Value: Joined), also in a table that keeps PS_ID but no contract; a
             ' row kept by its document's id answers its document's UK and contract.
             Dim contract = {"DOG_ID", "DOG_NPP"}.Contains(kv.Key.ToUpperInvariant())
-            Dim document = If(contract OrElse kv.Key.Equals("PS_ID", StringComparison.OrdinalIgnoreCase), DocumentOf(r, t), Nothing)
+            Dim document = If(contract OrElse kv.Key.Equals("PS_ID", StringComparison.OrdinalIgnoreCase), DocumentOf(r), Nothing)
             If Not t.Columns.Contains(kv.Key, StringComparer.OrdinalIgnoreCase) AndAlso Not (contract AndAlso t.Columns.Contains("PS_ID", StringComparer.OrdinalIgnoreCase)) AndAlso document Is Nothing Then Continue For
             Dim own = If(document IsNot Nothing, Value(document, kv.Key), If(contract, Value(r, kv.Key), Cell(r, kv.Key)))
             ' @D_END passed with @D_BEG ends the period asked for (U4512_LIST_ESVT), not a UK's end date D_END.
@@ -648,10 +648,10 @@ Public Class SqlStore
 
     ''' <summary>The document (payment, PD, operation) a row of another table is kept by (OPL_ID, PD_ID, VO_ID) where the
     ''' row keeps no UK or contract of its own (PS_ID, DOG_ID); else Nothing.</summary>
-    Private Function DocumentOf(r As Dictionary(Of String, Object), t As Table) As Dictionary(Of String, Object)
+    Private Function DocumentOf(r As Dictionary(Of String, Object)) As Dictionary(Of String, Object)
         If Not TypeOf Cell(r, "PS_ID") Is DBNull OrElse Not TypeOf Cell(r, "DOG_ID") Is DBNull Then Return Nothing
         Dim documents = {Tuple.Create("OPL_ID", "OPLATA"), Tuple.Create("PD_ID", "SPR_CONFIRM"), Tuple.Create("VO_ID", "SPR_VAL_OPR")}
-        If documents.Any(Function(d) tables.ContainsKey(d.Item2) AndAlso tables(d.Item2) Is t) Then Return Nothing
+        If documents.Any(Function(d) tables.ContainsKey(d.Item2) AndAlso tables(d.Item2).Rows.Contains(r)) Then Return Nothing
         For Each d In documents.Where(Function(x) Not TypeOf Cell(r, x.Item1) Is DBNull AndAlso tables.ContainsKey(x.Item2))
             Dim found = tables(d.Item2).Rows.FirstOrDefault(Function(x) Normal(Cell(x, d.Item1)) = Normal(Cell(r, d.Item1)))
             If found IsNot Nothing Then Return found
@@ -2922,9 +2922,8 @@ Public Class SqlStore
         End If
         ' A row kept by its document (an e-copy typed for a payment or a PD: OPL_ID, PD_ID only) answers its document's
         ' UK's number and date, as it matches that UK (DocumentOf).
-        If uk Is Nothing AndAlso UkColumns.Contains(column.ToUpperInvariant()) AndAlso TypeOf Cell(r, "PS_ID") Is DBNull Then
-            Dim own = tables.Values.FirstOrDefault(Function(x) x.Rows.Contains(r))
-            Dim document = If(own Is Nothing, Nothing, DocumentOf(r, own))
+        If uk Is Nothing AndAlso UkColumns.Contains(column.ToUpperInvariant()) Then
+            Dim document = DocumentOf(r)
             If document IsNot Nothing Then Return Value(document, column)
         End If
         ' A row that refers to a PD (PD_ID) and keeps no such column answers the PD's certificate and document.
