@@ -237,7 +237,7 @@ Public Class SqlStore
             End If
             ' STAT_INSERT: a statistical form received is kept with the client and UK of its UK number (@N_PC), which it answers.
             If name = "STAT_INSERT" Then UkOfNumber(passed)
-            ' The kinds of contracts are read by type (VK.Vid_KontrRead): 0 all, 1 contracts, 2 credit agreements (3, 4: NarrowedBy); PS_SELECT @TYPE 0 all.
+            ' The kinds of contracts are read by type (VK.Vid_KontrRead): 0 all, 1 contracts, 2 credit agreements (3, 4: NarrowedBy); PS_SELECT @TYPE 0 all (1, 2: NarrowedBy).
             If (name = "VID_KONTR_SELECT" OrElse name = "PS_SELECT") AndAlso passed.ContainsKey("TYPE") AndAlso Normal(passed("TYPE")) = "0" Then passed.Remove("TYPE")
             Dim narrow = NarrowedBy(name, info, passed)
             narrow = Unauthorised(narrow, passed)
@@ -2512,6 +2512,13 @@ Public Class SqlStore
             credit = IsCredit(passed("VID_KONTR"))
             passed.Remove("VID_KONTR")
         End If
+        ' The 4512-У forming lists are each of one kind of UK, as their windows' titles say: ЭСВТ's and ЭКВТ's contracts' (IS_CONTRACT
+        ' 1), ЭСКР's and ЭККР's credit agreements' (0); so are PS_SELECT's @TYPE 1 and 2, their UK boxes'.
+        Dim kind = If(name.StartsWith("U4512_LIST_"), If(name.EndsWith("KR"), "0", "1"), Nothing)
+        If name = "PS_SELECT" AndAlso passed.ContainsKey("TYPE") AndAlso {"1", "2"}.Contains(Normal(passed("TYPE"))) Then
+            kind = If(Normal(passed("TYPE")) = "2", "0", "1")
+            passed.Remove("TYPE")
+        End If
         Dim last = name.EndsWith("_LAST_NPP")
         Dim partner As Object = Nothing, ofUk As Object = Nothing
         If name = "IN_PART_SELECT_BY_PS" AndAlso passed.ContainsKey("PS_ID") Then
@@ -2525,6 +2532,7 @@ Public Class SqlStore
                            (partner Is Nothing OrElse Normal(Cell(r, "PARTNER_ID")) = Normal(partner) OrElse Normal(Cell(r, "PS_ID")) = Normal(ofUk)) AndAlso
                            (Not notCredit OrElse Normal(Cell(r, "TYPE")) <> "2") AndAlso
                            (Not credit.HasValue OrElse IsCredit(Value(r, "VID_KONTR")) = credit.Value) AndAlso
+                           (kind Is Nothing OrElse Normal(Value(r, "IS_CONTRACT")) = kind) AndAlso
                            (Not last OrElse CInt(Computed("PR_LAST", r)) = 1)
     End Function
 
@@ -2819,7 +2827,7 @@ Public Class SqlStore
     ''' counterparties and of accounts, countries, currencies, the client's residence), the row's short name for lists, the
     ''' counterparty's name (a contract's too: IN_PART_NAMEP) and country, a UK's contract columns, the UK's and the client's columns of their records (the UK's of a row kept by its document: its document's), a violation's UK (SPR_PS_ID) and match to an e-copy (GF_FILES_ID_INFO), a group's number of clients (RESIDENTS_COUNT), the last version of a contract (LAST_DOG_NPP) and
     ''' whether its kind is a contract's (IS_CONTRACT: 1, a credit agreement's 0; a UK's from its contract, else from the
-    ''' kind digit of its number); any other is NULL (RC 0, messages empty).</summary>
+    ''' kind digit of its number, as the row answers it: a row kept by its document its document's UK's); any other is NULL (RC 0, messages empty).</summary>
     Private Function Joined(column As String, r As Dictionary(Of String, Object)) As Object
         Select Case column.ToUpperInvariant()
             Case "LAST_DOG_NPP"
@@ -2828,7 +2836,7 @@ Public Class SqlStore
                 Return t.Rows.Where(Function(x) Normal(Cell(x, "DOG_ID")) = Normal(Cell(r, "DOG_ID"))).Select(Function(x) CInt(Amount(Cell(x, "DOG_NPP")))).DefaultIfEmpty(0).Max()
             Case "IS_CONTRACT"
                 Dim kind = Value(r, "VID_KONTR")
-                If TypeOf kind Is DBNull AndAlso TdsType.ToText(Cell(r, "N_PS")).Length >= 20 Then kind = TdsType.ToText(Cell(r, "N_PS")).Substring(19, 1)
+                If TypeOf kind Is DBNull AndAlso TdsType.ToText(Value(r, "N_PS")).Length >= 20 Then kind = TdsType.ToText(Value(r, "N_PS")).Substring(19, 1)
                 Dim kindType = Lookup("VID_KONTR", "KOD", kind, "TYPE")
                 Return If(TypeOf kindType Is DBNull, DBNull.Value, CObj(If(Normal(kindType) = "2", 0, 1)))
             Case "NAMER_FOR_LIST"
