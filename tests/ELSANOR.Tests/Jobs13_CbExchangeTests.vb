@@ -26,28 +26,36 @@ Public Class Jobs13_CbExchangeTests
         Return folder
     End Function
 
-    ''' <summary>A client with one registered contract (УК) whose number is new.</summary>
-    Private Function ClientWithUk(ByRef nPs As String, ByRef psID As Integer) As Integer
+    ''' <summary>A client with one registered contract (УК) whose number is new; given the client and a kind (5: a credit
+    ''' agreement's, as Jobs13_ListsTests.ClientWithCreditUk registers one: its kind is its number's), a further UK of the client.</summary>
+    Private Function ClientWithUk(ByRef nPs As String, ByRef psID As Integer, Optional client As Integer = 0, Optional kind As String = "1") As Integer
         Dim name = "ООО «ЦБ " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
-        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@INN", "7701000013", "@TYPE", "U")
-        nPs = (New Random().Next(10000000, 99999999)).ToString() & "/1000/0000/1/1"
+        If client = 0 Then
+            client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@INN", "7701000013", "@TYPE", "U")
+            ' Its non-resident partner.
+            Insert(db.ConnectionString(), "IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", client, "@NAMEP", "Partner GmbH", "@KODS", "276", "@NAMES", "ГЕРМАНИЯ")
+        Else
+            name = CStr(Rows(db.ConnectionString(), "RESIDENTS_SELECT_BY_ID", "@RESIDENT_ID", client).Rows(0)("NAMER"))
+        End If
+        nPs = (New Random().Next(10000000, 99999999)).ToString() & "/1000/0000/" & kind & "/1"
         psID = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", nPs, "@NAMER", name,
-                      "@D_PS", New Date(2024, 2, 1), "@PRIZ_138", "2", "@IS_CONTRACT", 1)
-        ' Its non-resident partner, and the contract's registration with this bank (its first transfer row).
-        Insert(db.ConnectionString(), "IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", client, "@NAMEP", "Partner GmbH", "@KODS", "276", "@NAMES", "ГЕРМАНИЯ")
+                      "@D_PS", New Date(2024, 2, 1), "@PRIZ_138", "2", "@IS_CONTRACT", If(kind = "1", CObj(1), DBNull.Value))
+        ' The contract's registration with this bank (its first transfer row).
         Insert(db.ConnectionString(), "PS_PEREVOD_INSERT", "@PEREVOD_ID", "@RESIDENT_ID", client, "@PS_ID", psID, "@REGNB", "1000/0000",
                "@D_OFORM_PEREVOD", New Date(2024, 2, 1))
         Return client
     End Function
 
     ' 13.1 4512-У → ЭСВТ → Формирование электронных сообщений по УК: the client's UK is listed, chosen, and its ЭСВТ
-    ' is written to the folder with a protocol. (13.5 ЭСКР, 13.9 ЭКВТ, 13.13 ЭККР take the same path.)
+    ' is written to the folder with a protocol; its credit agreement (ЭСКР's) is neither listed nor offered in the UK box.
+    ' (13.5 ЭСКР, 13.9 ЭКВТ, 13.13 ЭККР take the same path.)
     <Fact>
     Public Sub Esvt_BuildsTheMessageOfTheChosenUk()
-        Dim nPs As String = Nothing, psID As Integer
+        Dim nPs As String = Nothing, psID As Integer, creditPs As String = Nothing, creditID As Integer
         Dim client = ClientWithUk(nPs, psID)
+        ClientWithUk(creditPs, creditID, client, "5")
         Dim folder = NewFolder(), protocols = NewFolder()
-        Dim listed As New List(Of String)
+        Dim listed As New List(Of String), offered As New List(Of String)
         Dim main = MainWindow()
         Dim keptProtocols = Common.gPathProtokol
         Common.gPathProtokol = protocols
@@ -56,6 +64,7 @@ Public Class Jobs13_CbExchangeTests
                 Sub(f)
                     Dim residents = Field(Of DataSet)(f, "DS_Residents").Tables(0).Rows.Cast(Of DataRow).ToList()
                     f.cmbResidents.SelectedIndex = residents.FindIndex(Function(r) CInt(r("RESIDENT_ID")) = client) + 1
+                    offered.AddRange(f.cmbPS.Items.Cast(Of Object).Select(Function(x) x.ToString()))
                     f.TbFilePath.Text = folder
                     f.btnSelect.PerformClick()
                     Dim list = Field(Of DataSet)(f, "DSXml").Tables(0)
@@ -67,6 +76,7 @@ Public Class Jobs13_CbExchangeTests
                 Assert.Contains(answers.Texts, Function(t) t.Contains("Сформированы электронные сообщения ( ЭСВТ )"))
                 Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("УК с одинаковыми номерами"))
             End Using
+            Assert.Equal({"< все >", nPs}, offered)
             Assert.Equal({nPs}, listed)
             Dim xml = File.ReadAllText(Path.Combine(folder, VK.MakeXMlFileName_138(nPs)), Text.Encoding.GetEncoding(1251))
             Assert.Contains("<Pasport>" & nPs & "</Pasport>", xml)
@@ -231,14 +241,15 @@ Public Class Jobs13_CbExchangeTests
     ' (U4512_ECVT_SELECT answers every column the journal reads). (13.13-13.15 ЭККР: Jobs13_ListsTests.)
     <Fact>
     Public Sub Ecvt_WritesTheChosenElectronicCopy()
-        Dim nPs As String = Nothing, psID As Integer
+        Dim nPs As String = Nothing, psID As Integer, creditPs As String = Nothing, creditID As Integer
         Dim client = ClientWithUk(nPs, psID)
+        ClientWithUk(creditPs, creditID, client, "5")
         Dim pdf = Text.Encoding.ASCII.GetBytes("%PDF-1.4 copy of the contract")
         ' An e-copy stored in the database (TYPE_SAVE 2) of the UK's contract, as the e-copy card (FrmGRAFIC_FILESD_NEW) saves it:
-        ' the list works out its DOCUMENT_EXT from the EXTENSION chosen.
-        Dim filesID = Insert(db.ConnectionString(), "GRAFIC_FILES_INSERT", "@FILES_ID", "@RESIDENT_ID", client, "@TYPE_DOC", "PS", "@PS_ID", psID,
+        ' the list works out its DOCUMENT_EXT from the EXTENSION chosen. One of the client's credit agreement too: ЭККР's, not listed.
+        Dim filesID = {psID, creditID}.Select(Function(uk) Insert(db.ConnectionString(), "GRAFIC_FILES_INSERT", "@FILES_ID", "@RESIDENT_ID", client, "@TYPE_DOC", "PS", "@PS_ID", uk,
                              "@TYPE_SAVE", 2, "@PATH", DBNull.Value, "@NAME_FILE", "contract.pdf", "@PIC", pdf, "@EXTENSION", "PDF", "@NAME_DOC", "Контракт",
-                             "@DOCUMENT_NUMBER", "K-1", "@DOCUMENT_DATE", New Date(2024, 1, 15), "@DOCUMENT_PART_NUMBER", 1, "@UID", BCCAS.Current.User.UID)
+                             "@DOCUMENT_NUMBER", "K-1", "@DOCUMENT_DATE", New Date(2024, 1, 15), "@DOCUMENT_PART_NUMBER", 1, "@UID", BCCAS.Current.User.UID)).ToArray()(0)
         ' A payment under the UK and one of no UK, each with its e-copy as the e-copy card types it (TYPE_DOC OPLATA, OPL_ID
         ' only): the first is formed under its UK's number, the second (no UK number to name its file by) is not listed.
         Dim paymentPdf = Text.Encoding.ASCII.GetBytes("%PDF-1.4 copy of the payment")
@@ -251,7 +262,7 @@ Public Class Jobs13_CbExchangeTests
                    "@TYPE_SAVE", 2, "@PATH", DBNull.Value, "@NAME_FILE", "payment.pdf", "@PIC", paymentPdf, "@EXTENSION", "PDF", "@NAME_DOC", "Платёж",
                    "@DOCUMENT_NUMBER", "P-" & (i + 1), "@DOCUMENT_DATE", New Date(2024, 2, 10 + i), "@DOCUMENT_PART_NUMBER", 1, "@UID", BCCAS.Current.User.UID)
         Next
-        Dim folder = NewFolder(), protocols = NewFolder()
+        Dim folder = NewFolder(), protocols = NewFolder(), listed As New List(Of String)
         Dim main = MainWindow()
         Dim keptProtocols = Common.gPathProtokol
         Common.gPathProtokol = protocols
@@ -263,6 +274,7 @@ Public Class Jobs13_CbExchangeTests
                     f.TbFilePath.Text = folder
                     f.tbD_BEG.Text = "01.01.2024"
                     f.btnSelect.PerformClick()
+                    listed.AddRange(Field(Of DataSet)(f, "DSXml").Tables(0).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("N_PS"))))
                     f.btnSelectAll.PerformClick()
                     f.btnMakeEC.PerformClick()
                 End Sub)
@@ -273,6 +285,7 @@ Public Class Jobs13_CbExchangeTests
             CloseMainWindow()
             Common.gPathProtokol = keptProtocols
         End Try
+        Assert.Equal({nPs, nPs}, listed)
         Dim name = VK.MakeECFileName(nPs, "0000", "20240115", "000001", "PDF")
         Assert.Equal(pdf, File.ReadAllBytes(Path.Combine(folder, name)))
         Dim paymentName = VK.MakeECFileName(nPs, "0001", "20240210", "000001", "PDF")
