@@ -170,6 +170,7 @@ Public Class SqlStore
             If name = "OTCHET_OPLATA_2" Then Return PaymentsReport(args)
             If CheckReports.Contains(name) Then Return CheckReport(name, args)
             If name.StartsWith("PRINT_WARN_PS_") AndAlso name.EndsWith("_DETAILS") Then Return WarningDetails(name, args)
+            If name = "UK_U4512_SELECT" Then Return UkExchange(name, args)
             If name = "CRP_LIST_CONFIRM_PLUS" OrElse name = "CRP_LIST_CONFIRM_MINUS" Then Return DocumentsBySide(name, args)
             If name = "CRP_VBK_CONFIRM_138" AndAlso args.Any(Function(x) x.Name.Equals("PR_N_RAZDEL_VBK", StringComparison.OrdinalIgnoreCase) AndAlso Not TypeOf x.Value Is DBNull) Then Return DocumentsOfSubsection(name, args)
             If name = "VK_INFORMER_UPDATE" OrElse name = "VK_INFORMER_GET_UPDATE_RESULTS" Then Return InformerAnalysis(name, args)
@@ -2147,6 +2148,32 @@ Public Class SqlStore
             rs.Rows.Add(rs.Columns.Select(Function(c) Value(r, c)).ToArray())
         Next
         res.Sets.Add(rs)
+        Return res
+    End Function
+
+    ''' <summary>UK_U4512_SELECT (the UK card's «Ежедневная передача (4512-У)»): the UK's (@PS_ID) messages (set 1: the details
+    ''' of the ЭСВТ and ЭСКР archives, U4512_ESVT_DETAILS, U4512_ESKR_DETAILS) and e-copies (set 2: U4512_ECVT_DETAILS,
+    ''' U4512_ECKR_DETAILS), each with its archive's (by FILE_ID) DATE_F, ARJFILENAME and receipt PR_KVITOK_NAME as the journals
+    ''' name it (StatusNames), its own columns as the details journals show them; a detail whose archive is gone lists none.</summary>
+    Private Function UkExchange(name As String, args As List(Of SqlArg)) As CallResult
+        Dim ps = args.First(Function(a) a.Name.Equals("PS_ID", StringComparison.OrdinalIgnoreCase)).Value
+        Dim kvitok = StatusNames("PR_KVITOK_NAME").Split("|"c)
+        Dim res As New CallResult()
+        For Each sent In {"ES", "EC"}
+            Dim rs As New ResultSet()
+            rs.Columns.AddRange(procs(name).Sets(res.Sets.Count))
+            For Each kind In {"VT", "KR"}
+                Dim archives As Table = Nothing, details As Table = Nothing
+                If Not tables.TryGetValue("U4512_" & sent & kind, archives) OrElse Not tables.TryGetValue("U4512_" & sent & kind & "_DETAILS", details) Then Continue For
+                For Each d In details.Rows.Where(Function(x) Normal(Cell(x, "PS_ID")) = Normal(ps))
+                    Dim archive = archives.Rows.FirstOrDefault(Function(x) Normal(Cell(x, "FILE_ID")) = Normal(Cell(d, "FILE_ID")))
+                    If archive Is Nothing Then Continue For
+                    rs.Rows.Add(rs.Columns.Select(Function(c) If(c = "PR_KVITOK_NAME", If(StatusName(kvitok, Cell(archive, "PR_KVITOK")), CObj(DBNull.Value)),
+                                                              If(c = "DATE_F" OrElse c = "ARJFILENAME", Cell(archive, c), Value(d, c)))).ToArray())
+                Next
+            Next
+            res.Sets.Add(rs)
+        Next
         Return res
     End Function
 
