@@ -23,17 +23,22 @@ Public Class Jobs13_ListsTests
         Return folder
     End Function
 
-    ''' <summary>A client with one credit agreement (УК of kind 2) registered with this bank; its number is new.</summary>
-    Private Function ClientWithCreditUk(ByRef nPs As String, ByRef psID As Integer, Optional kind As String = "2") As Integer
+    ''' <summary>A client with one credit agreement (УК of kind 5) registered with this bank; its number is new.</summary>
+    Private Function ClientWithCreditUk(ByRef nPs As String, ByRef psID As Integer) As Integer
         Dim name = "ООО «Кредит " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
         Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@INN", "7701000013", "@TYPE", "U")
-        nPs = (New Random().Next(10000000, 99999999)).ToString() & "/1000/0000/" & kind & "/1"
-        psID = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", nPs, "@NAMER", name,
-                      "@D_PS", New Date(2024, 2, 1), "@PRIZ_138", "2")
         Insert(db.ConnectionString(), "IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", client, "@NAMEP", "Lender GmbH", "@KODS", "276", "@NAMES", "ГЕРМАНИЯ")
+        nPs = RegisteredUk(client, "5", psID)
+        Return client
+    End Function
+
+    ''' <summary>A UK of the client of the kind given (the digit after the bank's number) registered with this bank; its number is new.</summary>
+    Private Function RegisteredUk(client As Integer, kind As String, ByRef psID As Integer) As String
+        Dim nPs = (New Random().Next(10000000, 99999999)).ToString() & "/1000/0000/" & kind & "/1"
+        psID = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", nPs, "@D_PS", New Date(2024, 2, 1), "@PRIZ_138", "2")
         Insert(db.ConnectionString(), "PS_PEREVOD_INSERT", "@PEREVOD_ID", "@RESIDENT_ID", client, "@PS_ID", psID, "@REGNB", "1000/0000",
                "@D_OFORM_PEREVOD", New Date(2024, 2, 1))
-        Return client
+        Return nPs
     End Function
 
     ' 13.17 6406-У → ВБК (кредитные договоры), строка 13: the credit agreement with a payment in the period chosen (8-14
@@ -42,7 +47,7 @@ Public Class Jobs13_ListsTests
     <Fact>
     Public Sub CreditVbkLine13_WritesTheUksPayment()
         Dim nPs As String = Nothing, psID As Integer
-        Dim client = ClientWithCreditUk(nPs, psID, "5")
+        Dim client = ClientWithCreditUk(nPs, psID)
         Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@PS_ID", psID, "@NPP", 1, "@D_REFER", New Date(2025, 11, 12),
                "@DIRECTION", "1", "@KODOP", "21100", "@VALP", "978", "@SUMP", 1500D, "@VALK", "978", "@SUMK", 1500D, "@KODS", "276", "@PRIZ_138", "2")
         Rows(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@RESIDENT_ID", client, "@PS_ID", psID, "@SPR_ID", 1, "@NPP", 1, "@KODD", "01_3", "@DIRECTION", 1,
@@ -76,14 +81,16 @@ Public Class Jobs13_ListsTests
         Assert.Contains("<D302>10702010/110324/0000333</D302>", xml)
     End Sub
 
-    ' 13.5 4512-У → ЭСКР → Формирование электронных сообщений по УК: the client's credit agreement is listed
-    ' (U4512_LIST_ESKR), chosen, and its ЭСКР written to the folder with a protocol.
+    ' 13.5 4512-У → ЭСКР → Формирование электронных сообщений по УК: the client's credit agreement is offered in the UK
+    ' box (PS_SELECT @TYPE 2) and listed (U4512_LIST_ESKR), its contract's UK is not; chosen, its ЭСКР is written to the
+    ' folder with a protocol.
     <Fact>
     Public Sub Eskr_BuildsTheMessageOfTheChosenUk()
-        Dim nPs As String = Nothing, psID As Integer
+        Dim nPs As String = Nothing, psID As Integer, contractID As Integer
         Dim client = ClientWithCreditUk(nPs, psID)
+        RegisteredUk(client, "1", contractID)
         Dim folder = NewFolder(), protocols = NewFolder()
-        Dim listed As New List(Of String)
+        Dim listed As New List(Of String), offered As New List(Of String)
         Dim main = MainWindow()
         Dim keptProtocols = Common.gPathProtokol
         Common.gPathProtokol = protocols
@@ -92,6 +99,7 @@ Public Class Jobs13_ListsTests
                 Sub(f)
                     Dim residents = Field(Of DataSet)(f, "DS_Residents").Tables(0).Rows.Cast(Of DataRow).ToList()
                     f.cmbResidents.SelectedIndex = residents.FindIndex(Function(r) CInt(r("RESIDENT_ID")) = client) + 1
+                    offered.AddRange(f.cmbPS.Items.Cast(Of Object).Select(Function(i) CStr(i)))
                     f.TbFilePath.Text = folder
                     f.btnSelect.PerformClick()
                     listed.AddRange(Field(Of DataSet)(f, "DSXml").Tables(0).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("N_PS"))))
@@ -101,6 +109,7 @@ Public Class Jobs13_ListsTests
                 Run(main, "mnuESKR_Make_Click")
                 Assert.Contains(answers.Texts, Function(t) t.Contains("Сформированы электронные сообщения ( ЭСКР )"))
             End Using
+            Assert.Equal({"< все >", nPs}, offered)
             Assert.Equal({nPs}, listed)
             Dim xml = File.ReadAllText(Path.Combine(folder, VK.MakeXMlFileName_138(nPs)), Text.Encoding.GetEncoding(1251))
             Assert.Contains("<Pasport>" & nPs & "</Pasport>", xml)
@@ -112,19 +121,23 @@ Public Class Jobs13_ListsTests
     End Sub
 
     ' 13.13 4512-У → ЭККР → Формирование электронных сообщений c копиями документов по УК: the e-copy of the credit
-    ' agreement is listed (U4512_LIST_ECKR), chosen, and written under its 4512-У name, kept with the copy. 13.14
+    ' agreement is listed (U4512_LIST_ECKR), that of the client's contract's UK is not; chosen, it is written under its
+    ' 4512-У name, kept with the copy. 13.14
     ' Формирование архивных файлов packs it into the day's archive, and 13.15 Журнал регистрации архивных файлов shows
     ' that archive in its fields (U4512_ECKR_SELECT answers every column the journal reads).
     <Fact>
     Public Sub Eckr_WritesTheChosenElectronicCopy()
-        Dim nPs As String = Nothing, psID As Integer
-        Dim client = ClientWithCreditUk(nPs, psID, "5")
+        Dim nPs As String = Nothing, psID As Integer, contractID As Integer, filesID As Integer
+        Dim client = ClientWithCreditUk(nPs, psID)
+        RegisteredUk(client, "1", contractID)
         Dim pdf = Text.Encoding.ASCII.GetBytes("%PDF-1.4 copy of the loan agreement")
-        ' An e-copy stored in the database (TYPE_SAVE 2) of the UK's agreement, as the e-copy card (FrmGRAFIC_FILESD_NEW) saves it.
-        Dim filesID = Insert(db.ConnectionString(), "GRAFIC_FILES_INSERT", "@FILES_ID", "@RESIDENT_ID", client, "@TYPE_DOC", "PS", "@PS_ID", psID,
+        ' An e-copy stored in the database (TYPE_SAVE 2) of each UK's agreement, as the e-copy card (FrmGRAFIC_FILESD_NEW) saves it; the credit agreement's last.
+        For Each uk In {contractID, psID}
+            filesID = Insert(db.ConnectionString(), "GRAFIC_FILES_INSERT", "@FILES_ID", "@RESIDENT_ID", client, "@TYPE_DOC", "PS", "@PS_ID", uk,
                              "@TYPE_SAVE", 2, "@PATH", DBNull.Value, "@NAME_FILE", "loan.pdf", "@PIC", pdf, "@EXTENSION", "PDF", "@NAME_DOC", "Кредитный договор",
                              "@DOCUMENT_NUMBER", "L-1", "@DOCUMENT_DATE", New Date(2024, 1, 15), "@DOCUMENT_PART_NUMBER", 1, "@UID", BCCAS.Current.User.UID)
-        Dim folder = NewFolder(), protocols = NewFolder()
+        Next
+        Dim folder = NewFolder(), protocols = NewFolder(), listed As New List(Of String)
         Dim main = MainWindow()
         Dim keptProtocols = Common.gPathProtokol
         Common.gPathProtokol = protocols
@@ -136,6 +149,7 @@ Public Class Jobs13_ListsTests
                     f.TbFilePath.Text = folder
                     f.tbD_BEG.Text = "01.01.2024"
                     f.btnSelect.PerformClick()
+                    listed.AddRange(Field(Of DataSet)(f, "DSXml").Tables(0).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("N_PS"))))
                     f.btnSelectAll.PerformClick()
                     f.btnMakeEC.PerformClick()
                 End Sub)
@@ -146,6 +160,7 @@ Public Class Jobs13_ListsTests
             CloseMainWindow()
             Common.gPathProtokol = keptProtocols
         End Try
+        Assert.Equal({nPs}, listed)
         Dim name = VK.MakeECFileName(nPs, "0000", "20240115", "000001", "PDF")
         Assert.Equal(pdf, File.ReadAllBytes(Path.Combine(folder, name)))
         Dim copy = Rows(db.ConnectionString(), "GRAFIC_FILES_SELECT_BY_ID", "@RESIDENT_ID", client, "@FILES_ID", filesID).Rows(0)
@@ -197,7 +212,7 @@ Public Class Jobs13_ListsTests
     <Fact>
     Public Sub EskrArchive_IsShownInTheJournal()
         Dim nPs As String = Nothing, psID As Integer
-        ClientWithCreditUk(nPs, psID, "5")
+        ClientWithCreditUk(nPs, psID)
         Dim messages = NewFolder(), archives = NewFolder(), protocols = NewFolder()
         ReadBCCASSET()
         File.WriteAllText(Path.Combine(messages, VK.MakeXMlFileName_138(nPs)), "<TRANSPORT/>")
