@@ -26,21 +26,15 @@ Public Class Jobs13_CbExchangeTests
         Return folder
     End Function
 
-    ''' <summary>A client with one registered contract (УК) whose number is new; given the client and a kind (5: a credit
-    ''' agreement's, as Jobs13_ListsTests.ClientWithCreditUk registers one: its kind is its number's), a further UK of the client.</summary>
-    Private Function ClientWithUk(ByRef nPs As String, ByRef psID As Integer, Optional client As Integer = 0, Optional kind As String = "1") As Integer
+    ''' <summary>A client with one registered contract (УК) whose number is new.</summary>
+    Private Function ClientWithUk(ByRef nPs As String, ByRef psID As Integer) As Integer
         Dim name = "ООО «ЦБ " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
-        If client = 0 Then
-            client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@INN", "7701000013", "@TYPE", "U")
-            ' Its non-resident partner.
-            Insert(db.ConnectionString(), "IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", client, "@NAMEP", "Partner GmbH", "@KODS", "276", "@NAMES", "ГЕРМАНИЯ")
-        Else
-            name = CStr(Rows(db.ConnectionString(), "RESIDENTS_SELECT_BY_ID", "@RESIDENT_ID", client).Rows(0)("NAMER"))
-        End If
-        nPs = (New Random().Next(10000000, 99999999)).ToString() & "/1000/0000/" & kind & "/1"
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@INN", "7701000013", "@TYPE", "U")
+        nPs = (New Random().Next(10000000, 99999999)).ToString() & "/1000/0000/1/1"
         psID = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", nPs, "@NAMER", name,
-                      "@D_PS", New Date(2024, 2, 1), "@PRIZ_138", "2", "@IS_CONTRACT", If(kind = "1", CObj(1), DBNull.Value))
-        ' The contract's registration with this bank (its first transfer row).
+                      "@D_PS", New Date(2024, 2, 1), "@PRIZ_138", "2", "@IS_CONTRACT", 1)
+        ' Its non-resident partner, and the contract's registration with this bank (its first transfer row).
+        Insert(db.ConnectionString(), "IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", client, "@NAMEP", "Partner GmbH", "@KODS", "276", "@NAMES", "ГЕРМАНИЯ")
         Insert(db.ConnectionString(), "PS_PEREVOD_INSERT", "@PEREVOD_ID", "@RESIDENT_ID", client, "@PS_ID", psID, "@REGNB", "1000/0000",
                "@D_OFORM_PEREVOD", New Date(2024, 2, 1))
         Return client
@@ -51,9 +45,9 @@ Public Class Jobs13_CbExchangeTests
     ' (13.5 ЭСКР, 13.9 ЭКВТ, 13.13 ЭККР take the same path.)
     <Fact>
     Public Sub Esvt_BuildsTheMessageOfTheChosenUk()
-        Dim nPs As String = Nothing, psID As Integer, creditPs As String = Nothing, creditID As Integer
+        Dim nPs As String = Nothing, psID As Integer, creditID As Integer
         Dim client = ClientWithUk(nPs, psID)
-        ClientWithUk(creditPs, creditID, client, "5")
+        Jobs13_ListsTests.RegisteredUk(db.ConnectionString(), client, "5", creditID)
         Dim folder = NewFolder(), protocols = NewFolder()
         Dim listed As New List(Of String), offered As New List(Of String)
         Dim main = MainWindow()
@@ -241,9 +235,9 @@ Public Class Jobs13_CbExchangeTests
     ' (U4512_ECVT_SELECT answers every column the journal reads). (13.13-13.15 ЭККР: Jobs13_ListsTests.)
     <Fact>
     Public Sub Ecvt_WritesTheChosenElectronicCopy()
-        Dim nPs As String = Nothing, psID As Integer, creditPs As String = Nothing, creditID As Integer
+        Dim nPs As String = Nothing, psID As Integer, creditID As Integer
         Dim client = ClientWithUk(nPs, psID)
-        ClientWithUk(creditPs, creditID, client, "5")
+        Jobs13_ListsTests.RegisteredUk(db.ConnectionString(), client, "5", creditID)
         Dim pdf = Text.Encoding.ASCII.GetBytes("%PDF-1.4 copy of the contract")
         ' An e-copy stored in the database (TYPE_SAVE 2) of the UK's contract, as the e-copy card (FrmGRAFIC_FILESD_NEW) saves it:
         ' the list works out its DOCUMENT_EXT from the EXTENSION chosen. One of the client's credit agreement too: ЭККР's, not listed.

@@ -28,15 +28,15 @@ Public Class Jobs13_ListsTests
         Dim name = "ООО «Кредит " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
         Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@INN", "7701000013", "@TYPE", "U")
         Insert(db.ConnectionString(), "IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", client, "@NAMEP", "Lender GmbH", "@KODS", "276", "@NAMES", "ГЕРМАНИЯ")
-        nPs = RegisteredUk(client, "5", psID)
+        nPs = RegisteredUk(db.ConnectionString(), client, "5", psID)
         Return client
     End Function
 
     ''' <summary>A UK of the client of the kind given (the digit after the bank's number) registered with this bank; its number is new.</summary>
-    Private Function RegisteredUk(client As Integer, kind As String, ByRef psID As Integer) As String
+    Friend Shared Function RegisteredUk(connection As String, client As Integer, kind As String, ByRef psID As Integer) As String
         Dim nPs = (New Random().Next(10000000, 99999999)).ToString() & "/1000/0000/" & kind & "/1"
-        psID = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", nPs, "@D_PS", New Date(2024, 2, 1), "@PRIZ_138", "2")
-        Insert(db.ConnectionString(), "PS_PEREVOD_INSERT", "@PEREVOD_ID", "@RESIDENT_ID", client, "@PS_ID", psID, "@REGNB", "1000/0000",
+        psID = Insert(connection, "PS_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@N_PS", nPs, "@D_PS", New Date(2024, 2, 1), "@PRIZ_138", "2")
+        Insert(connection, "PS_PEREVOD_INSERT", "@PEREVOD_ID", "@RESIDENT_ID", client, "@PS_ID", psID, "@REGNB", "1000/0000",
                "@D_OFORM_PEREVOD", New Date(2024, 2, 1))
         Return nPs
     End Function
@@ -88,7 +88,7 @@ Public Class Jobs13_ListsTests
     Public Sub Eskr_BuildsTheMessageOfTheChosenUk()
         Dim nPs As String = Nothing, psID As Integer, contractID As Integer
         Dim client = ClientWithCreditUk(nPs, psID)
-        RegisteredUk(client, "1", contractID)
+        RegisteredUk(db.ConnectionString(), client, "1", contractID)
         Dim folder = NewFolder(), protocols = NewFolder()
         Dim listed As New List(Of String), offered As New List(Of String)
         Dim main = MainWindow()
@@ -129,7 +129,7 @@ Public Class Jobs13_ListsTests
     Public Sub Eckr_WritesTheChosenElectronicCopy()
         Dim nPs As String = Nothing, psID As Integer, contractID As Integer, filesID As Integer
         Dim client = ClientWithCreditUk(nPs, psID)
-        RegisteredUk(client, "1", contractID)
+        RegisteredUk(db.ConnectionString(), client, "1", contractID)
         Dim pdf = Text.Encoding.ASCII.GetBytes("%PDF-1.4 copy of the loan agreement")
         ' An e-copy stored in the database (TYPE_SAVE 2) of each UK's agreement, as the e-copy card (FrmGRAFIC_FILESD_NEW) saves it; the credit agreement's last.
         For Each uk In {contractID, psID}
