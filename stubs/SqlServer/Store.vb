@@ -238,8 +238,8 @@ Public Class SqlStore
             End If
             ' STAT_INSERT: a statistical form received is kept with the client and UK of its UK number (@N_PC), which it answers.
             If name = "STAT_INSERT" Then UkOfNumber(passed)
-            ' The kinds of contracts are read by type (VK.Vid_KontrRead): 0 all, 1 contracts, 2 credit agreements (3, 4: NarrowedBy); PS_SELECT @TYPE 0 all (1, 2: NarrowedBy).
-            If (name = "VID_KONTR_SELECT" OrElse name = "PS_SELECT") AndAlso passed.ContainsKey("TYPE") AndAlso Normal(passed("TYPE")) = "0" Then passed.Remove("TYPE")
+            ' The kinds of contracts are read by type (VK.Vid_KontrRead): 0 all, 1 contracts, 2 credit agreements (3, 4: NarrowedBy).
+            If name = "VID_KONTR_SELECT" AndAlso passed.ContainsKey("TYPE") AndAlso Normal(passed("TYPE")) = "0" Then passed.Remove("TYPE")
             Dim narrow = NarrowedBy(name, info, passed)
             narrow = Unauthorised(narrow, passed)
             narrow = Filtered(name, narrow, passed)
@@ -2540,12 +2540,8 @@ Public Class SqlStore
             passed.Remove("VID_KONTR")
         End If
         ' The 4512-У forming lists are each of one kind of UK, as their windows' titles say: ЭСВТ's and ЭКВТ's contracts' (IS_CONTRACT
-        ' 1), ЭСКР's and ЭККР's credit agreements' (0); so are PS_SELECT's @TYPE 1 and 2, their UK boxes'.
+        ' 1), ЭСКР's and ЭККР's credit agreements' (0); their UK boxes' PS_SELECT @TYPE 1 and 2 so (Filtered, as UK_SELECT_181).
         Dim kind = If(name.StartsWith("U4512_LIST_"), If(name.EndsWith("KR"), "0", "1"), Nothing)
-        If name = "PS_SELECT" AndAlso passed.ContainsKey("TYPE") AndAlso {"1", "2"}.Contains(Normal(passed("TYPE"))) Then
-            kind = If(Normal(passed("TYPE")) = "2", "0", "1")
-            passed.Remove("TYPE")
-        End If
         Dim last = name.EndsWith("_LAST_NPP")
         Dim partner As Object = Nothing, ofUk As Object = Nothing
         If name = "IN_PART_SELECT_BY_PS" AndAlso passed.ContainsKey("PS_ID") Then
@@ -2575,8 +2571,8 @@ Public Class SqlStore
     ''' 0 the others; @FLAG_DOGOVOR, @FLAG_UK, @FLAG_SPD, @FLAG_KOR 1 the rows with a contract, a UK (a contract: a UK
     ''' registered on it), a certificate, a correction, 0 those without; @FLAG_OTHER_DOCUMENT the payments identified on
     ''' another document (N_KONTR, D_KONTR); @FLAG_DIRECTION 1 the credits (directions 1, 7, 8), -1 the debits (2, 9, 0);
-    ''' @FLAG_STATUS 1 the UK on register (no D_CLOSE), 0 those taken off; UK_SELECT_181 @TYPE 1 contracts, 2 credit
-    ''' agreements, @FLAG_ACCEPT 1 the UK accepted from another bank; the lists' @VID_KONTR a list of kinds; VIDOP_SELECT
+    ''' @FLAG_STATUS 1 the UK on register (no D_CLOSE), 0 those taken off; UK_SELECT_181 and PS_SELECT @TYPE 1 contracts, 2 credit
+    ''' agreements (any other: all), @FLAG_ACCEPT 1 the UK accepted from another bank; the lists' @VID_KONTR a list of kinds; VIDOP_SELECT
     ''' @TYPE the operation codes for contracts (1) or credit agreements (2); the advanced payment filter's X_BEG..X_END ranges (the search's X..X_END; the payment report's X_S..X_PO; a report's of the column as the row answers it, text by its order), X_LIST lists "A#B" (currencies by their first three
     ''' characters), @FLAG_PRIZ_OUT 1 set, 2 not set, @TYPE_SCHET_ID the account's type, @NAMEP a part of the counterparty's
     ''' name; PS_SELECT_FOR_PEREOF (16.2) leaves out the UK that already hold a change (UK_MOD) of @D_PS_MOD on the basis
@@ -2721,9 +2717,9 @@ Public Class SqlStore
             Dim kind = take("TYPE_UK")
             rules.Add(Function(r) Not TypeOf Value(r, "PRIZ_PROLONG") Is DBNull AndAlso (kind Is Nothing OrElse KindOf(r) = kind))
         End If
-        If name = "UK_SELECT_181" Then
+        If name = "UK_SELECT_181" OrElse name = "PS_SELECT" Then
             Dim kind = take("TYPE")
-            If kind IsNot Nothing AndAlso kind <> "0" Then rules.Add(Function(r) Normal(Value(r, "IS_CONTRACT")) = If(kind = "2", "0", "1"))
+            If kind = "1" OrElse kind = "2" Then rules.Add(Function(r) Normal(Value(r, "IS_CONTRACT")) = If(kind = "2", "0", "1"))
             ' «Принятые на обслуживание из другого банка» (@FLAG_ACCEPT 1): the UK with a registration record dated as accepted
             ' for servicing on a transfer (D_OFORM_PEREVOD, which a UK's first record never has; the acceptance 16.12 and the
             ' card's transfer records write it).
