@@ -116,6 +116,8 @@ Public Class SqlStore
             If name = "XML_LOAD_RESIDENTS" OrElse name = "XML_LOAD_PS" OrElse name = "XML_LOAD_SPR_CONFIRM" Then FindLoaded(name, args)
             ' A PD of a customs declaration loaded from an АСВКБ file (XML_LOAD_SPR_CONFIRM_DT) is a new PD row.
             If name = "XML_LOAD_SPR_CONFIRM_DT" Then name = "SPR_CONFIRM_INSERT"
+            ' A UK's change received from the client bank (PS_MOD_LOAD_SELNEZO) is kept among the UK's changes, as the UK card keeps its own.
+            If name = "PS_MOD_LOAD_SELNEZO" Then name = "UK_MOD_INSERT"
             If name.StartsWith("XML_VBK_LOAD_VBK_") Then Return LoadVbk(name, args)
             If name = "PS_ALL_PEREOF" Then Return ChangeUk(args)
             If name = "XML_VBK_MOVE_SELECT" Then Return VbkToMove(args)
@@ -403,9 +405,12 @@ Public Class SqlStore
                     For Each r In rows
                         Select Case verb
                             Case "UPDATE", "SET"
-                                ' @UID names who makes the change, not a value of the row.
+                                ' @UID names who makes the change, not a value of the row; nor do the *_ORIGINAL keys, nor, in a change
+                                ' by <key>_ORIGINAL, the columns the procedure answers (VIOLATIONS_UPDATE's VIOLATION_ID, VIOLATION_NPP).
+                                Dim answered = If(key IsNot Nothing AndAlso passed.ContainsKey(key & "_ORIGINAL") AndAlso info.Sets.Count > 0, info.Sets(0), New List(Of String))
                                 For Each kv In passed
-                                    If Not IsStatus(kv.Key) AndAlso Not kv.Key.Equals("UID", StringComparison.OrdinalIgnoreCase) Then r(kv.Key) = Typed(kv.Key, kv.Value) : AddColumn(t, kv.Key)
+                                    If Not IsStatus(kv.Key) AndAlso Not kv.Key.Equals("UID", StringComparison.OrdinalIgnoreCase) AndAlso Not kv.Key.EndsWith("_ORIGINAL", StringComparison.OrdinalIgnoreCase) AndAlso
+                                       Not answered.Contains(kv.Key, StringComparer.OrdinalIgnoreCase) Then r(kv.Key) = Typed(kv.Key, kv.Value) : AddColumn(t, kv.Key)
                                 Next
                                 If name = "UK_UPDATE" AndAlso passed.ContainsKey("D_OFORM_PEREVOD") Then CurrentRegistration(r, passed)
                             Case "DELETE"
@@ -668,7 +673,8 @@ Public Class SqlStore
         ' part passed also as <part>_ORIGINAL (a change of the part itself) by that; NULL and '' the same.
         Dim part = Function(k As String) Normal(If(passed.ContainsKey(k & "_ORIGINAL"), passed(k & "_ORIGINAL"), passed(k))).Replace(ChrW(0), "")
         If key IsNot Nothing AndAlso key.Contains("+") AndAlso passed.ContainsKey(key.Split("+"c)(0)) Then Return key.Split("+"c).All(Function(k) Not passed.ContainsKey(k) OrElse Normal(Cell(r, k)).Replace(ChrW(0), "") = part(k))
-        If key IsNot Nothing AndAlso passed.ContainsKey(key) AndAlso Not byFilter Then Return Normal(Cell(r, key)) = Normal(passed(key))
+        ' A single key passed also as <key>_ORIGINAL (the row's key, the key itself its output: a violation's card) by the original.
+        If key IsNot Nothing AndAlso passed.ContainsKey(key) AndAlso Not byFilter Then Return Normal(Cell(r, key)) = Normal(If(passed.ContainsKey(key & "_ORIGINAL"), passed(key & "_ORIGINAL"), passed(key)))
         Dim any = False
         For Each kv In passed
             If Not kv.Key.EndsWith("_ID", StringComparison.OrdinalIgnoreCase) OrElse Not r.ContainsKey(kv.Key) Then Continue For
@@ -2154,10 +2160,10 @@ Public Class SqlStore
     ''' <summary>UK_U4512_SELECT (the UK card's «Ежедневная передача (4512-У)»): the UK's (@PS_ID) messages (set 1: the details
     ''' of the ЭСВТ and ЭСКР archives, U4512_ESVT_DETAILS, U4512_ESKR_DETAILS) and e-copies (set 2: U4512_ECVT_DETAILS,
     ''' U4512_ECKR_DETAILS), each with its archive's (by FILE_ID) DATE_F, ARJFILENAME and receipt PR_KVITOK_NAME as the journals
-    ''' name it (StatusNames), its own columns as the details journals show them; a detail whose archive is gone lists none.</summary>
+    ''' name it (StatusNames), its own columns (its STATUS_CHECK_DESCR named) as the details journals show them; a detail whose archive is gone lists none.</summary>
     Private Function UkExchange(name As String, args As List(Of SqlArg)) As CallResult
         Dim ps = args.First(Function(a) a.Name.Equals("PS_ID", StringComparison.OrdinalIgnoreCase)).Value
-        Dim kvitok = StatusNames("PR_KVITOK_NAME").Split("|"c)
+        Dim kvitok = StatusNames("PR_KVITOK_NAME").Split("|"c), check = StatusNames("_DETAILS_SELECT_BY_FILE_ID STATUS_CHECK_DESCR").Split("|"c)
         Dim res As New CallResult()
         For Each sent In {"ES", "EC"}
             Dim rs As New ResultSet()
@@ -2169,7 +2175,8 @@ Public Class SqlStore
                     Dim archive = archives.Rows.FirstOrDefault(Function(x) Normal(Cell(x, "FILE_ID")) = Normal(Cell(d, "FILE_ID")))
                     If archive Is Nothing Then Continue For
                     rs.Rows.Add(rs.Columns.Select(Function(c) If(c = "PR_KVITOK_NAME", If(StatusName(kvitok, Cell(archive, "PR_KVITOK")), CObj(DBNull.Value)),
-                                                              If(c = "DATE_F" OrElse c = "ARJFILENAME", Cell(archive, c), Value(d, c)))).ToArray())
+                                                              If(c = "STATUS_CHECK_DESCR", If(StatusName(check, Cell(d, "STATUS_CHECK")), CObj(DBNull.Value)),
+                                                              If(c = "DATE_F" OrElse c = "ARJFILENAME", Cell(archive, c), Value(d, c))))).ToArray())
                 Next
             Next
             res.Sets.Add(rs)
@@ -2528,14 +2535,14 @@ Public Class SqlStore
     ''' <summary>What a selecting procedure narrows beyond the passed columns (the parameters it reads otherwise are taken
     ''' out of passed): a line naming a key reads that key's row only (an id of 0, a code '' none: a new UK card, a
     ''' counterparty without a country); VID_KONTR_SELECT @TYPE 3 and 4 (the contract cards' lists) the kinds that are not
-    ''' credit agreements (TYPE 2); DOGOVOR_SELECT_BY_ID's @VID_KONTR a class (1 contracts, 5 credit agreements); the
+    ''' credit agreements (TYPE 2); DOGOVOR_SELECT_BY_ID's and DOGOVOR_SELECT's @VID_KONTR a class (1 contracts, 5 credit agreements; DOGOVOR_SELECT's '' all); the
     ''' *_LAST_NPP procedures each contract's last version; IN_PART_SELECT_BY_PS, for a UK on a contract, the counterparties of the UK and of its contract.</summary>
     Private Function NarrowedBy(name As String, info As ProcInfo, passed As Dictionary(Of String, Object)) As Func(Of Dictionary(Of String, Object), Boolean)
         Dim keyValue = If(info.Key <> "" AndAlso Not info.Key.Contains("+") AndAlso passed.ContainsKey(info.Key), passed(info.Key), Nothing)
         Dim notCredit = name = "VID_KONTR_SELECT" AndAlso passed.ContainsKey("TYPE") AndAlso (Normal(passed("TYPE")) = "3" OrElse Normal(passed("TYPE")) = "4")
         If notCredit Then passed.Remove("TYPE")
         Dim credit As Boolean? = Nothing
-        If name = "DOGOVOR_SELECT_BY_ID" AndAlso passed.ContainsKey("VID_KONTR") AndAlso Not TypeOf passed("VID_KONTR") Is DBNull Then
+        If (name = "DOGOVOR_SELECT_BY_ID" OrElse name = "DOGOVOR_SELECT" AndAlso Normal(Cell(passed, "VID_KONTR")) <> "") AndAlso passed.ContainsKey("VID_KONTR") AndAlso Not TypeOf passed("VID_KONTR") Is DBNull Then
             credit = IsCredit(passed("VID_KONTR"))
             passed.Remove("VID_KONTR")
         End If
@@ -3265,14 +3272,15 @@ Public Class SqlStore
     ''' <summary>A status column's names by its code (blank: NULL, *: any other), as the windows' own lists name them: an
     ''' archive's (the journals' combos, Frm4512U_ESVT_JOURNAL.vb:59-62, Frm788P_ZAPROS_JOURNAL.vb:81-84,
     ''' Frm4498U_ARHOS_JOURNAL.vb:68-70), a 4498-У message's (Frm4498U_ARHOS_JOURNAL_DETAILS.vb:46-47: any receipt the second),
-    ''' a 788-П message's (its details' combos) and an FNS receipt's (Frm4512U_ESVT_JOURNAL_KVIT_RECEIVE.vb:657). Keyed by the
-    ''' name column, or by a part of the procedure's name and the column.</summary>
+    ''' a 4512-У and 788-П message's (their details' combos, Frm4512U_ESVT_JOURNAL_DETAILS.vb:39-43; a 788-П query's its own,
+    ''' applied after) and an FNS receipt's (Frm4512U_ESVT_JOURNAL_KVIT_RECEIVE.vb:657). Keyed by the name column, or by a part
+    ''' of the procedure's name and the column.</summary>
     Private Shared ReadOnly StatusNames As New Dictionary(Of String, String) From {
         {"PR_KVITOK_NAME", "PR_KVITOK|=Отправлен|0=Отправлен|1=Принят|2=Не принят"},
         {"KVIT_REZ_ARH_DESCR", "KVIT_REZ_ARH|=Отправлен|0=Отправлен|1=Принят|2=Не принят"},
         {"KVIT_REZ_ES_DESCR", "KVIT_REZ_ES|=Отправлено, ожидает ИЭС о принятии ( об отказе в принятии )|*=Получено ИЭС о принятии ( об отказе в принятии )"},
+        {"_DETAILS_SELECT_BY_FILE_ID STATUS_CHECK_DESCR", "STATUS_CHECK|=Отправлено (ожидает квитанции о принятии/непринятии)|1=Получена квитанция о непринятии|0=Получена квитанция о принятии"},
         {"P788_QUERY_ARJ_DETAILS_ STATUS_CHECK_DESCR", "STATUS_CHECK|=Отправлено (ожидается ЭС / Уведомление)|1=Получено Уведомление|0=Получено ЭС"},
-        {"P788_ES_ARJ_DETAILS_ STATUS_CHECK_DESCR", "STATUS_CHECK|=Отправлено (ожидает квитанции о принятии/непринятии)|1=Получена квитанция о непринятии|0=Получена квитанция о принятии"},
         {"_WITH_KVIT_FNS STATUS_CHECK_DESCR", "STATUS_CHECK|0=Квитанция получена из ФНС России"}}
 
     ''' <summary>The name a status code has in a StatusNames list (its parts after the code column), Nothing when unnamed.</summary>
