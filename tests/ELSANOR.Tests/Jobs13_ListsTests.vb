@@ -137,7 +137,7 @@ Public Class Jobs13_ListsTests
                              "@TYPE_SAVE", 2, "@PATH", DBNull.Value, "@NAME_FILE", "loan.pdf", "@PIC", pdf, "@EXTENSION", "PDF", "@NAME_DOC", "Кредитный договор",
                              "@DOCUMENT_NUMBER", "L-1", "@DOCUMENT_DATE", New Date(2024, 1, 15), "@DOCUMENT_PART_NUMBER", 1, "@UID", BCCAS.Current.User.UID)
         Next
-        Dim folder = NewFolder(), protocols = NewFolder(), listed As New List(Of String)
+        Dim bare = ClientWithCreditUk("", 0), folder = NewFolder(), protocols = NewFolder(), listed As New List(Of String)
         Dim main = MainWindow()
         Dim keptProtocols = Common.gPathProtokol
         Common.gPathProtokol = protocols
@@ -145,15 +145,20 @@ Public Class Jobs13_ListsTests
             Using answers = New ModalAnswers().Answer(Of Frm4512U_ECKR)(
                 Sub(f)
                     Dim residents = Field(Of DataSet)(f, "DS_Residents").Tables(0).Rows.Cast(Of DataRow).ToList()
-                    f.cmbResidents.SelectedIndex = residents.FindIndex(Function(r) CInt(r("RESIDENT_ID")) = client) + 1
                     f.TbFilePath.Text = folder
                     f.tbD_BEG.Text = "01.01.2024"
-                    f.btnSelect.PerformClick()
+                    ' A client with no e-copy chosen first: its empty list, then the client's, fill the same DataSet.
+                    For Each c In {bare, client}
+                        f.cmbResidents.SelectedIndex = residents.FindIndex(Function(r) CInt(r("RESIDENT_ID")) = c) + 1
+                        f.btnSelect.PerformClick()
+                    Next
                     listed.AddRange(Field(Of DataSet)(f, "DSXml").Tables(0).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("N_PS"))))
                     f.btnSelectAll.PerformClick()
                     f.btnMakeEC.PerformClick()
                 End Sub)
                 Run(main, "mnuECKR_Make_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("данных не найдено"))
+                Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("Ошибка"))
                 Assert.Contains(answers.Texts, Function(t) t.Contains("Сформированы электронные сообщения ( ЭККР )"))
             End Using
         Finally

@@ -564,6 +564,8 @@ Public Class Jobs14_FtsTests
         ' The request as the UK card makes it (its UK number, date and client are the database's join).
         Rows(db.ConnectionString(), "U172_INFO_INSERT", "@RESIDENT_ID", resident, "@PS_ID", ps, "@NPP", 1,
              "@INFO_DATE", Common.gBaseDate, "@INFO_RESULT", 1, "@ES_XML", es)
+        Dim bare = "2406" & tag & "/1000/0000/1/2"
+        Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", resident, "@N_PS", bare, "@D_PS", New Date(2024, 6, 3))
         Dim main = MainWindow()
         Dim kept = {Common.gPathToES172U, Common.gPathProtokol}
         Common.gPathToES172U = esDir
@@ -572,11 +574,17 @@ Public Class Jobs14_FtsTests
             Using answers = New ModalAnswers().Answer(Of Frm172U_ES)(
                 Sub(f)
                     f.cmbResidents.SelectedIndex = f.cmbResidents.Items.IndexOf(client)
-                    f.btnSelect.PerformClick()
+                    ' A UK with no request chosen first: its empty list, then the UK's, fill the same DataSet.
+                    For Each uk In {bare, nPs}
+                        f.cmbPS.SelectedIndex = f.cmbPS.Items.IndexOf(uk)
+                        f.btnSelect.PerformClick()
+                    Next
                     f.btnSelectAll.PerformClick()
                     f.btnMakeXML.PerformClick()
                 End Sub)
                 Run(main, "mnu172U_ES_Make_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("данных не найдено"))
+                Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("Ошибка"))
                 Assert.Contains(answers.Texts, Function(t) t.Contains("Сформированы электронные сообщения"))
             End Using
         Finally
