@@ -14,11 +14,12 @@ Public Class Jobs16_AcceptUkTests
         Return Tuple.Create(Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@TYPE", "U"), name)
     End Function
 
-    ''' <summary>The client's contracts К-(client)-1 and К-(client)-2, a UK registered on each: the two UK.</summary>
-    Friend Shared Function TwoContractsWithUk(connection As String, client As Integer, name As String) As Integer()
-        Return {1, 2}.Select(Function(n) Insert(connection, "UK_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@NAMER", name, "@N_PS", "2603000" & n & "/1481/0000/1/" & client,
+    ''' <summary>The client's contracts К-(client)-1 (export, or of the kind given) and К-(client)-2 (export), a UK
+    ''' registered on each (its number of its contract's kind): the two UK.</summary>
+    Friend Shared Function TwoContractsWithUk(connection As String, client As Integer, name As String, Optional kind As String = "1") As Integer()
+        Return {1, 2}.Select(Function(n) Insert(connection, "UK_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@NAMER", name, "@N_PS", "2603000" & n & "/1481/0000/" & If(n = 1, kind, "1") & "/" & client,
                                                 "@D_PS", New Date(2026, 3, 2), "@PRIZ_138", "2", "@DOG_NPP", 1, "@DOG_ID",
-                                                Insert(connection, "DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", client, "@DOG_NPP", 1, "@VID_KONTR", "1",
+                                                Insert(connection, "DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", client, "@DOG_NPP", 1, "@VID_KONTR", If(n = 1, kind, "1"),
                                                        "@N_KONTR", "К-" & client & "-" & n, "@D_KONTR", New Date(2026, 1, 10)))).ToArray()
     End Function
 

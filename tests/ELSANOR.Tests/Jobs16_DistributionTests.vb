@@ -60,13 +60,14 @@ Public Class Jobs16_DistributionTests
         End Try
     End Sub
 
-    ' 16.23 Distribution of a payment over PD: the client's payment of 500 for exported goods chosen in «Распределение
-    ' платежей», «Распределить» automatically onto both its PD (300 and 400) puts 300 onto the first and only the 200 left
-    ' onto the second; the payment is then fully distributed and the PD stand among those it went to.
+    ' 16.23 Distribution of a payment over PD: the client's payment of 500 for imported goods under its import contract,
+    ' chosen with the contract in «Распределение платежей», «Распределить» automatically onto both its PD (300 and 400)
+    ' puts 300 onto the first and only the 200 left onto the second; the payment is then fully distributed and the PD
+    ' stand among those it went to.
     <Fact>
     Public Sub DistributePayment_AutomaticallyOntoPdUpToThePaymentsRemainder()
         Dim name As String = Nothing
-        Dim ids = New Jobs16_MoreTests(db).NewContractWithPdAndPayment("Платёж", name)
+        Dim ids = New Jobs16_MoreTests(db).NewContractWithPdAndPayment("Платёж", name, "2")
         Dim second = Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@PD_ID", "@RESIDENT_ID", ids(0), "@DOG_ID", ids(3), "@DOG_NPP", 1,
                             "@N_GTD", "10000000/050226/0000002", "@KODD", "01_3", "@D_DOC", New Date(2026, 2, 5), "@VALK", "840", "@SUMK", 400D)
         Dim main = MainWindow()
@@ -77,6 +78,7 @@ Public Class Jobs16_DistributionTests
                 answers.Answer(Of FrmRaspOplata)(
                     Sub(f)
                         f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(name)
+                        f.cmbDogovor.SelectedIndex = f.cmbDogovor.FindString("Контракт № И-" & ids(0) & " ")
                         f.gridOplata.CurrentCell = f.gridOplata.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("OPL_ID").Value) = ids(2)).Cells("OPL_ID")
                         Assert.True(f.btnRaspPD.Enabled)
                         Run(f, "btnRaspPD_Click")
@@ -98,8 +100,8 @@ Public Class Jobs16_DistributionTests
                 Assert.Contains("платёж полностью распределён", answers.Texts(0))
                 Assert.Contains("успешно обработано : 2", answers.Texts(1))
             End Using
-            ' The payment of an operation code of exported goods is distributed as such.
-            Assert.Equal("Распределение Платежа на ПД (Экспорт товаров)", title)
+            ' The payment of an operation code of imported goods is distributed as such.
+            Assert.Equal("Распределение Платежа на ПД (Импорт товаров)", title)
             Assert.Equal(300D, distributed(ids(1)))
             Assert.Equal(200D, distributed(second))
             Assert.Equal(0D, CDec(left))

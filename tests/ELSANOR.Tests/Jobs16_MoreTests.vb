@@ -48,33 +48,35 @@ Public Class Jobs16_MoreTests
             CloseMainWindow()
         End Try
     End Sub
-    ''' <summary>A client's export contract with a PD of 300 USD and an export advance of 500 USD under it: client, PD,
-    ''' payment, contract.</summary>
-    Friend Function NewContractWithPdAndPayment(prefix As String, ByRef name As String) As Integer()
+    ''' <summary>A client's export contract (or import one, kind 2) with a PD of 300 USD and an export advance of 500 USD
+    ''' (an import one's paid for imported goods) under it: client, PD, payment, contract.</summary>
+    Friend Function NewContractWithPdAndPayment(prefix As String, ByRef name As String, Optional kind As String = "1") As Integer()
         Dim client = NewClient(prefix)
-        Dim dog = Insert(db.ConnectionString(), "DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", client.Item1, "@DOG_NPP", 1, "@VID_KONTR", "1",
+        Dim dog = Insert(db.ConnectionString(), "DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", client.Item1, "@DOG_NPP", 1, "@VID_KONTR", kind,
                          "@N_KONTR", "И-" & client.Item1, "@D_KONTR", New Date(2026, 1, 10))
         Dim pd = Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@PD_ID", "@RESIDENT_ID", client.Item1, "@DOG_ID", dog, "@DOG_NPP", 1,
                         "@N_GTD", "10000000/010226/0000001", "@KODD", "01_3", "@D_DOC", New Date(2026, 2, 1), "@VALK", "840", "@SUMK", 300D)
         Dim paid = Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client.Item1, "@DOG_ID", dog,
-                          "@DOG_NPP", 1, "@DIRECTION", "1", "@KODOP", "10100", "@D_REFER", New Date(2026, 1, 20), "@VALK", "840", "@SUMK", 500D)
+                          "@DOG_NPP", 1, "@DIRECTION", If(kind = "2", "2", "1"), "@KODOP", If(kind = "2", "11100", "10100"), "@D_REFER", New Date(2026, 1, 20), "@VALK", "840", "@SUMK", 500D)
         name = client.Item2
         Return {client.Item1, pd, paid, dog}
     End Function
 
-    ' 16.24 Distribution of a PD over payments: «Распределить» by hand puts 100 of the client's payment onto the PD;
-    ' the payment then stands among those distributed onto it, with that sum and its remainder.
+    ' 16.24 Distribution of a PD over payments: «Распределить» by hand puts 100 of the client's payment onto the PD of its
+    ' import contract (listed with the contract chosen); the payment then stands among those distributed onto it, with that
+    ' sum and its remainder.
     <Fact>
     Public Sub DistributePd_PutsPartOfAPaymentOnThePd()
         Dim main = MainWindow()
         Try
             Dim name As String = Nothing
-            Dim ids = NewContractWithPdAndPayment("Распределение", name)
+            Dim ids = NewContractWithPdAndPayment("Распределение", name, "2")
             Dim distributed As DataGridViewRow = Nothing
             Using answers = New ModalAnswers()
                 answers.Answer(Of FrmRaspSpr_Confirm)(
                     Sub(f)
                         f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(name)
+                        f.cmbDogovor.SelectedIndex = f.cmbDogovor.FindString("Контракт № И-" & ids(0) & " ")
                         f.gridPD.CurrentCell = f.gridPD.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PD_ID").Value) = ids(1)).Cells("PD_ID")
                         Run(f, "btnRasp_Click")
                     End Sub)
@@ -86,7 +88,7 @@ Public Class Jobs16_MoreTests
                         distributed = f.gridHand.Rows.Cast(Of DataGridViewRow).Single()
                     End Sub)
                 Run(main, "mnuRaspredPD_Click")
-                Assert.Equal({"Распределение ПД на Платежи (Экспорт товаров): Распределение выполнено успешно. OK"}, answers.Texts)
+                Assert.Equal({"Распределение ПД на Платежи (Импорт товаров): Распределение выполнено успешно. OK"}, answers.Texts)
             End Using
             Assert.Equal(ids(2), CInt(distributed.Cells("H_OPL_ID").Value))
             Assert.Equal(100D, CDec(distributed.Cells("H_SUM_RASPR_THIS_PD").Value))
@@ -96,16 +98,16 @@ Public Class Jobs16_MoreTests
             CloseMainWindow()
         End Try
     End Sub
-    ' 16.26 Mass cancellation of the distribution: one client's contracts К-1 and К-2, each with its UK and a payment and
-    ' a PD kept under the UK (as their cards save them), each payment distributed onto its UK's PD. Cancelled for a day
-    ' before the links were made, both stay; for К-1, only К-1's link goes (its payment is on К-1 through its UK);
-    ' another client's distribution stays.
+    ' 16.26 Mass cancellation of the distribution: one client's contracts К-1 (import of works, services) and К-2, each
+    ' with its UK and a payment and a PD kept under the UK (as their cards save them), each payment distributed onto its
+    ' UK's PD. Cancelled for a day before the links were made, both stay; for К-1's UK (which chooses К-1), only К-1's
+    ' link goes (its payment is on К-1 through its UK); another client's distribution stays.
     <Fact>
     Public Sub MassCancelDistribution_DropsTheClientsDistributionOnly()
         Dim client = NewClient("Отмена")
         Dim otherName As String = Nothing
         Dim others = NewContractWithPdAndPayment("Отмена", otherName)
-        Dim uks = Jobs16_AcceptUkTests.TwoContractsWithUk(db.ConnectionString(), client.Item1, client.Item2)
+        Dim uks = Jobs16_AcceptUkTests.TwoContractsWithUk(db.ConnectionString(), client.Item1, client.Item2, "4")
         Dim onUk = Function(uk As Integer) As Integer()
                        Dim pd = Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@PD_ID", "@RESIDENT_ID", client.Item1, "@PS_ID", uk, "@DOG_ID", DBNull.Value,
                                        "@KODD", "01_3", "@D_DOC", New Date(2026, 2, 1), "@VALK", "840", "@SUMK", 300D, "@PRIZ_138", "2")
@@ -118,7 +120,7 @@ Public Class Jobs16_MoreTests
             Rows(db.ConnectionString(), "OPLATA_SPR_CONFIRM_RASPRED", "@RESIDENT_ID", d(0), "@OPL_ID", d(2), "@PD_ID", d(1), "@SUMK", 100D, "@RC", 0)
         Next
         Dim linked = Function(d As Integer()) Rows(db.ConnectionString(), "OPLATA_SELECT_RASPRED", "@RESIDENT_ID", d(0), "@PD_ID", d(1)).Rows.Count
-        Dim outOfRange As Integer() = Nothing
+        Dim outOfRange As Integer() = Nothing, contract As String = Nothing
         Dim main = MainWindow()
         Try
             Using answers = New ModalAnswers()
@@ -130,7 +132,8 @@ Public Class Jobs16_MoreTests
                         Run(f, "btnRun_Click")
                         outOfRange = {linked(k1), linked(k2)}
                         f.tbBEG.Text = "" : f.tbEND.Text = ""
-                        f.cmbDogovor.SelectedIndex = f.cmbDogovor.FindString("Контракт № К-" & client.Item1 & "-1 ")
+                        f.cmbPS.SelectedIndex = f.cmbPS.FindStringExact("26030001/1481/0000/4/" & client.Item1)
+                        contract = f.cmbDogovor.Text
                         Run(f, "btnRun_Click")
                     End Sub)
                 Run(main, "mnuCancelRaspredAll_Click")
@@ -138,6 +141,7 @@ Public Class Jobs16_MoreTests
                 Assert.Contains(answers.Texts, Function(t) t.Contains("Массовая отмена распределения ПД на Платежи завершена"))
             End Using
             Assert.Equal({1, 1}, outOfRange)
+            Assert.StartsWith("Контракт № К-" & client.Item1 & "-1 ", contract)
             Assert.Equal(0, linked(k1))
             Assert.Equal(1, linked(k2))
             Assert.Equal(others(2), CInt(Rows(db.ConnectionString(), "OPLATA_SELECT_RASPRED", "@RESIDENT_ID", others(0), "@PD_ID", others(1)).Rows.Cast(Of DataRow).Single()("OPL_ID")))
