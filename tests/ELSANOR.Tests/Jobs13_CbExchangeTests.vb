@@ -457,15 +457,18 @@ Public Class Jobs13_CbExchangeTests
         File.Delete(exported.Single())
     End Sub
 
-    ' 13.22 Выявление нарушений → «Добавить» → «Добавить нарушение»: a violation entered by hand for the client, with the
-    ' norm picked from the list of norms, is saved for the chosen period and listed.
+    ' 13.22 Выявление нарушений → «Добавить» → «Добавить нарушение»: two violations entered by hand for the client, with the
+    ' norm picked from the list of norms, are saved for the chosen period and listed; «Изменить» on the first, its sum
+    ' changed in the card and «Записать»: the list the card refreshes shows it, under its own keys, with the new sum, and
+    ' every other violation as it was.
     <Fact>
     Public Sub Violations_AddedByHandIsSavedAndListed()
         Dim nPs As String = Nothing, psID As Integer
         Dim client = ClientWithUk(nPs, psID)
         Dim norm = Insert(db.ConnectionString(), "TYPES_VIOLATIONS_INSERT", "@VIOLATION_TYPE", "@N_ACCEPT_AKT", "181-И",
                           "@D_ACCEPT_AKT", New Date(2017, 8, 16), "@N_PUNKT", "5.7", "@NAME_REGULATORY_ACT", "Инструкция 181-И")
-        Dim listed As New List(Of Integer)
+        Dim listed As New List(Of Integer), sums As New Queue(Of String)({"4000", "3000"})
+        Dim before As New Dictionary(Of Integer, Decimal), after As New Dictionary(Of Integer, Decimal)
         Dim main = MainWindow()
         FrmMDI_RESIDENTS.RefreshResidents(BCCAS.Data.RowSelect.Down, client)
         MDI.SelectDocument(MDI.MDIForm.Residents)
@@ -473,8 +476,18 @@ Public Class Jobs13_CbExchangeTests
             Answer(Of Frm4498U)(
                 Sub(f)
                     Run(f, "BtnAdd_Click")
-                    Dim grid = Field(Of DataGridView)(f, "GridVIOL")
+                    Run(f, "BtnAdd_Click")
+                    Dim grid = Field(Of BCCAS.Data.GridView)(f, "GridVIOL")
                     listed.AddRange(grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("VIOLATION_ID").Value)))
+                    For Each r In grid.Rows.Cast(Of DataGridViewRow)()
+                        before(CInt(r.Cells("VIOLATION_ID").Value)) = CDec(r.Cells("SUM_VIOLATION").Value)
+                    Next
+                    Dim first = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CDec(r.Cells("SUM_VIOLATION").Value) = 4000D)
+                    grid.SetCurrentRow(New BCCAS.Data.PrimaryKey From {{"RESIDENT_ID", client}, {"VIOLATION_ID", first.Cells("VIOLATION_ID").Value}, {"VIOLATION_NPP", first.Cells("VIOLATION_NPP").Value}})
+                    Run(f, "btnEdit_Click")
+                    For Each r In grid.Rows.Cast(Of DataGridViewRow)()
+                        after(CInt(r.Cells("VIOLATION_ID").Value)) = CDec(r.Cells("SUM_VIOLATION").Value)
+                    Next
                 End Sub).
             Answer(Of FrmQuestion)(Sub(f) f.btnAdd.PerformClick()).
             Answer(Of Frm4498U_List_TYPES_VIOLATIONS)(
@@ -484,11 +497,16 @@ Public Class Jobs13_CbExchangeTests
                 End Sub).
             Answer(Of Frm4498U_ADD)(
                 Sub(f)
+                    If f.BtnAdd.Text = "Записать" Then
+                        f.tbSUM_VIOLATION.Text = "4500"
+                        f.BtnAdd.PerformClick()
+                        Return
+                    End If
                     Dim residents = Field(Of DataSet)(f, "DS_Residents").Tables(0).Rows.Cast(Of DataRow).ToList()
                     f.cmbResident.SelectedIndex = residents.FindIndex(Function(r) CInt(r("RESIDENT_ID")) = client)
                     f.tbDATE_VIOLATION.Text = "01.03.2024"
                     f.cmbKOD_VAL.Text = "840"
-                    f.tbSUM_VIOLATION.Text = "1500"
+                    f.tbSUM_VIOLATION.Text = sums.Dequeue()
                     f.btnMove.PerformClick()
                     f.BtnAdd.PerformClick()
                 End Sub)
@@ -500,12 +518,11 @@ Public Class Jobs13_CbExchangeTests
             End Try
             Assert.Contains(answers.Texts, Function(t) t.Contains("Нарушение добавлено в базу данных."))
         End Using
-        Dim saved = Rows(db.ConnectionString(), "VIOLATIONS_SELECT", "@RESIDENT_ID", client).Rows.Cast(Of DataRow).Single()
-        Assert.Equal(norm, CInt(saved("VIOLATION_TYPE")))
-        Assert.Equal(1500D, CDec(saved("SUM_VIOLATION")))
-        Assert.Equal("840", CStr(saved("KOD_VAL")))
-        Assert.Equal(New Date(2024, 3, 1), CDate(saved("DATE_VIOLATION")))
-        Assert.Contains(CInt(saved("VIOLATION_ID")), listed)
+        Dim saved = Rows(db.ConnectionString(), "VIOLATIONS_SELECT", "@RESIDENT_ID", client).Rows.Cast(Of DataRow).OrderBy(Function(r) CDec(r("SUM_VIOLATION"))).ToList()
+        Assert.All(saved, Sub(r) Assert.Equal({CStr(norm), "840", "01.03.2024"}, {CStr(r("VIOLATION_TYPE")), CStr(r("KOD_VAL")), CDate(r("DATE_VIOLATION")).ToString("dd.MM.yyyy")}))
+        Assert.All(saved, Sub(r) Assert.Contains(CInt(r("VIOLATION_ID")), listed))
+        Assert.Equal(before.Select(Function(kv) New KeyValuePair(Of Integer, Decimal)(kv.Key, If(kv.Value = 4000D, 4500D, kv.Value))).OrderBy(Function(kv) kv.Key), after.OrderBy(Function(kv) kv.Key))
+        Assert.Equal({3000D, 4500D}, saved.Select(Function(r) CDec(r("SUM_VIOLATION"))))
     End Sub
 
     ' 13.4 (receipts) 4512-У → ЭСВТ → Приём квитанций о принятии (непринятии) ЭСВТ: two messages of one UK in one archive
