@@ -90,44 +90,70 @@ Public Class Jobs15_ClientExchangeTests
 
     ' 15.2 Обмен с ВК УВЭД → Приём информации от Клиента Банка: the client programme's file (data and schema, the bank's
     ' register number and the client's INN as its namespace) is read, its client found by the INN and its documents
-    ' counted for loading.
+    ' counted for loading; loaded, each UK's change in it (U_PS_MOD, PS_MOD_LOAD_SELNEZO) is kept among that UK's
+    ' changes, as its card lists them.
     <Fact>
     Public Sub ReceiveFromClient_ReadsTheClientsFile()
         Dim inn = "77" & New Random().Next(10000000, 99999999)
-        Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@TYPE", "U", "@NAMER", "ООО «Участник ВЭД»", "@NAMER_FOR_LIST", "ООО «Участник ВЭД»", "@INN", inn)
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@TYPE", "U", "@NAMER", "ООО «Участник ВЭД»", "@NAMER_FOR_LIST", "ООО «Участник ВЭД»", "@INN", inn)
+        Dim contract, credit As Integer
+        Dim nContract = Jobs13_ListsTests.RegisteredUk(db.ConnectionString(), client, "1", contract), nCredit = Jobs13_ListsTests.RegisteredUk(db.ConnectionString(), client, "5", credit)
         Dim main = MainWindow()
         Dim xml = Path.Combine(Path.GetTempPath(), "client_" & Guid.NewGuid().ToString("N") & ".oub")
         Dim sent As New DataSet("SELNEZO") With {.Namespace = gBankRegNumber & inn}
         Dim uk = sent.Tables.Add("U_PS")
+        uk.Columns.Add("SELECT_FLAG", GetType(Boolean))
+        uk.Columns.Add("PS_ID", GetType(Integer))
         uk.Columns.Add("N_PS")
-        uk.Rows.Add("1")
-        uk.Rows.Add("2")
+        uk.Rows.Add(False, contract, nContract)
+        uk.Rows.Add(False, credit, nCredit)
+        Dim changes = sent.Tables.Add("U_PS_MOD")
+        ' Its dates as the load reads them (Load_PS_MOD): text, year-month-day.
+        For Each c In {"PS__N_PS", "N_PS_MOD", "D_PS_MOD", "N_DOC_PEREOF", "PRIZ_PEREOF", "D_SIGN_PEREOF", "D_PRED_PEREOF", "D_END_PREV", "PS__UNI_ID", "UNI_ID", "PRIZ_D_SIGN_EQ_D_BEGIN", "PRIM", "TIP_XML"}
+            changes.Columns.Add(c)
+        Next
+        changes.Rows.Add(nContract, "1", "2024-03-15", "ДС-1", "1")
+        changes.Rows.Add(nCredit, "1", "2024-03-18", "ДС-7", "1")
         Dim pd = sent.Tables.Add("U_SPR_CONFIRM_ALL")
         pd.Columns.Add("N_GTD")
         pd.Rows.Add("10702010/010124/0000001")
         sent.WriteXml(xml)
         sent.WriteXmlSchema(xml & ".s")
-        Dim counts As String = Nothing, client As String = Nothing, canLoad As Boolean
+        Dim counts As String = Nothing, name As String = Nothing, canLoad As Boolean
+        Dim protocols = gPathProtokol, notepads = Running("notepad.exe")
+        gPathProtokol = Path.GetTempPath()
         Try
             Using answers = New ModalAnswers().Answer(Of FrmSELNEZO_IMPORT)(
                 Sub(f)
                     f.tbNameXmlFile.Text = xml
                     Run(f, "CheckXmlFile")
                     counts = f.TxtCount_PS.Text & "/" & f.TxtCount_SPR_CONFIRM.Text
-                    client = f.cmbNameR.Text
+                    name = f.cmbNameR.Text
                     canLoad = f.btnLoad.Enabled
+                    f.chkLoad.Checked = True
+                    f.ChkPS.Checked = True
+                    Run(f, "btnLoad_Click", f, EventArgs.Empty)
                 End Sub)
                 Run(main, "mnuImportFromClient_Click")
-                Assert.Empty(answers.Texts)
+                Assert.Contains("Действия по приёму информации из XML-файла завершены.", Assert.Single(answers.Texts))
             End Using
+            ' The protocol the program opens in notepad: notepad closed, the protocol deleted.
+            File.Delete(Started("notepad.exe", notepads).Last())
         Finally
             CloseMainWindow()
+            gPathProtokol = protocols
             File.Delete(xml)
             File.Delete(xml & ".s")
         End Try
         Assert.Equal("2/1", counts)
-        Assert.Equal("ООО «Участник ВЭД»", client)
+        Assert.Equal("ООО «Участник ВЭД»", name)
         Assert.True(canLoad)
+        ' The UK cards' «Сведения о внесении изменений»: the change received, with its number, date and document.
+        For Each seen In {(CType(New FrmUK_Contract(Action.Edit, client, contract), Form), "1 15.03.2024 ДС-1 1"), (New FrmUK_Credit(Action.Edit, client, credit), "1 18.03.2024 ДС-7 1")}
+            Using card = seen.Item1
+                Assert.Equal({seen.Item2}, CType(Jobs06_UkMoreTests.Field(card, "gridPereof"), DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join(" ", {"N_PS_MOD", "D_PS_MOD", "N_DOC_PEREOF", "PRIZ_PEREOF"}.Select(Function(c) r.Cells(c).FormattedValue))).ToArray())
+            End Using
+        Next
     End Sub
 
     ' 15.3 Обмен с ВК УВЭД → Что такое ВК УВЭД ?: the description beside the programme is handed to the system's
