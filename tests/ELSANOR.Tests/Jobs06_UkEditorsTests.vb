@@ -29,11 +29,13 @@ Public Class Jobs06_UkEditorsTests
                       "@D_ES_LAST_WRITE", Common.gBaseDate.Date, "@SIZE_ES", 100, "@ND", "ES-2", "@RC", 0)
             jobs.Rows("U4512_ECKR_DETAILS_INSERT", "@FILE_ID", ec, "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a, "@GF_FILES_ID", 0, "@N_PC", nPs(a), "@CHANGES_NUMBER", 0,
                       "@D_EC", Common.gBaseDate.Date, "@D_EC_LAST_WRITE", Common.gBaseDate.Date, "@SIZE_EC", 100, "@ND", "EC-1", "@RC", 0)
+            ' The copy's receipt of acceptance, as the ЭККР details journal sets it for all the archive's copies.
+            jobs.Rows("U4512_ECKR_DETAILS_UPDATE_STATUS", "@FILE_ID", ec, "@STATUS_CHECK", 0, "@UID", BCCAS.Current.User.UID, "@RC", 0)
             Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
             FrmMDI_UK.RefreshUK(BCCAS.Data.RowSelect.Down, a)
             Dim marked As Object = Nothing, messages As String() = Nothing, copies As String() = Nothing
             Dim listed = Function(card As Form, grid As String) DirectCast(ListBindingHelper.GetList(CType(Jobs06_UkMoreTests.Field(card, grid), DataGridView).DataSource), Collections.IList).
-                Cast(Of DataRowView).Select(Function(r) r("ND").ToString() & " " & r("ARJFILENAME").ToString() & " " & r("PR_KVITOK_NAME").ToString()).ToArray()
+                Cast(Of DataRowView).Select(Function(r) r("ND").ToString() & " " & r("ARJFILENAME").ToString() & " " & r("PR_KVITOK_NAME").ToString() & " " & r("STATUS_CHECK_DESCR").ToString()).ToArray()
 
             jobs.Driving(Of FrmUK_Credit)(Sub() frm.Edit(),
                 Sub(card) Jobs06_UkMoreTests.OnCard(card, Sub()
@@ -49,8 +51,8 @@ Public Class Jobs06_UkEditorsTests
             Assert.Equal({"УК успешно рекомендован к передаче в рамках 4512-У.", "Информация о рекомендации к передаче в рамках 4512-У успешно удалена."}, jobs.Messages)
             Assert.Equal(Common.gBaseDate.Date, CDate(marked).Date)
             Assert.True(IsDBNull(jobs.Rows("UK_SELECT", "@PS_ID", a).Rows(0)("D_REC_SEND_FTS")))
-            Assert.Equal({"ES-1 ESKR_" & tag & ".ARJ Отправлен"}, messages)
-            Assert.Equal({"EC-1 ECKR_" & tag & ".ARJ Отправлен"}, copies)
+            Assert.Equal({"ES-1 ESKR_" & tag & ".ARJ Отправлен Отправлено (ожидает квитанции о принятии/непринятии)"}, messages)
+            Assert.Equal({"EC-1 ECKR_" & tag & ".ARJ Отправлен Получена квитанция о принятии"}, copies)
         End Using
     End Sub
 

@@ -390,7 +390,14 @@ Public Class Jobs13_CbExchangeTests
                         f.btnEdit.PerformClick()
                     End Sub).
                 Answer(Of Frm4512U_ESVT_JOURNAL_DETAILS)(
-                    Sub(f) detailed.AddRange(Field(Of DataSet)(f, "DS").Tables(0).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("N_PC")) & "|" & f.LbCount.Text))).
+                    Sub(f)
+                        ' «Статус ЭСВТ» names the message's status, also once «Сохранить» stores the receipt of acceptance chosen.
+                        Dim shown = Sub() detailed.AddRange(Field(Of DataSet)(f, "DS").Tables(0).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("N_PC")) & "|" & f.LbCount.Text & "|" & r("STATUS_CHECK_DESCR").ToString()))
+                        shown()
+                        f.cmbStatus_Check.SelectedIndex = 2
+                        f.btnSave.PerformClick()
+                        shown()
+                    End Sub).
                 Answer(Of Frm4512U_ESVT_JOURNAL_KVIT_RECEIVE)(
                     Sub(f)
                         f.tbNUM_F_BEG.Text = CStr(header("NUM_F"))
@@ -405,7 +412,7 @@ Public Class Jobs13_CbExchangeTests
         Finally
             CloseMainWindow()
         End Try
-        Assert.Equal({nPs & "|1 / 1"}, detailed)
+        Assert.Equal({nPs & "|1 / 1|Отправлено (ожидает квитанции о принятии/непринятии)", nPs & "|1 / 1|Получена квитанция о принятии"}, detailed)
         Assert.Contains(nPs & "|" & CStr(header("ARJFILENAME")) & "|" & CStr(header("NUM_F")), received)
         Assert.All(received, Function(r) r.EndsWith("|" & CStr(header("NUM_F"))))
     End Sub
