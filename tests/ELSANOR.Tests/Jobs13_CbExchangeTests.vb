@@ -480,7 +480,7 @@ Public Class Jobs13_CbExchangeTests
         Dim norm = Insert(db.ConnectionString(), "TYPES_VIOLATIONS_INSERT", "@VIOLATION_TYPE", "@N_ACCEPT_AKT", "181-И",
                           "@D_ACCEPT_AKT", New Date(2017, 8, 16), "@N_PUNKT", "5.7", "@NAME_REGULATORY_ACT", "Инструкция 181-И")
         Dim listed As New List(Of Integer), sums As New Queue(Of String)({"4000", "3000"})
-        Dim before As New Dictionary(Of Integer, Decimal), after As New Dictionary(Of Integer, Decimal)
+        Dim before As New Dictionary(Of Integer, Decimal), after As New Dictionary(Of Integer, Decimal), edited As Integer
         Dim main = MainWindow()
         FrmMDI_RESIDENTS.RefreshResidents(BCCAS.Data.RowSelect.Down, client)
         MDI.SelectDocument(MDI.MDIForm.Residents)
@@ -494,7 +494,8 @@ Public Class Jobs13_CbExchangeTests
                     For Each r In grid.Rows.Cast(Of DataGridViewRow)()
                         before(CInt(r.Cells("VIOLATION_ID").Value)) = CDec(r.Cells("SUM_VIOLATION").Value)
                     Next
-                    Dim first = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CDec(r.Cells("SUM_VIOLATION").Value) = 4000D)
+                    Dim first = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CDec(r.Cells("SUM_VIOLATION").Value) = 4000D AndAlso CInt(r.Cells("RESIDENT_ID").Value) = client)
+                    edited = CInt(first.Cells("VIOLATION_ID").Value)
                     grid.SetCurrentRow(New BCCAS.Data.PrimaryKey From {{"RESIDENT_ID", client}, {"VIOLATION_ID", first.Cells("VIOLATION_ID").Value}, {"VIOLATION_NPP", first.Cells("VIOLATION_NPP").Value}})
                     Run(f, "btnEdit_Click")
                     For Each r In grid.Rows.Cast(Of DataGridViewRow)()
@@ -533,7 +534,7 @@ Public Class Jobs13_CbExchangeTests
         Dim saved = Rows(db.ConnectionString(), "VIOLATIONS_SELECT", "@RESIDENT_ID", client).Rows.Cast(Of DataRow).OrderBy(Function(r) CDec(r("SUM_VIOLATION"))).ToList()
         Assert.All(saved, Sub(r) Assert.Equal({CStr(norm), "840", "01.03.2024"}, {CStr(r("VIOLATION_TYPE")), CStr(r("KOD_VAL")), CDate(r("DATE_VIOLATION")).ToString("dd.MM.yyyy")}))
         Assert.All(saved, Sub(r) Assert.Contains(CInt(r("VIOLATION_ID")), listed))
-        Assert.Equal(before.Select(Function(kv) New KeyValuePair(Of Integer, Decimal)(kv.Key, If(kv.Value = 4000D, 4500D, kv.Value))).OrderBy(Function(kv) kv.Key), after.OrderBy(Function(kv) kv.Key))
+        Assert.Equal(before.Select(Function(kv) New KeyValuePair(Of Integer, Decimal)(kv.Key, If(kv.Key = edited, 4500D, kv.Value))).OrderBy(Function(kv) kv.Key), after.OrderBy(Function(kv) kv.Key))
         Assert.Equal({3000D, 4500D}, saved.Select(Function(r) CDec(r("SUM_VIOLATION"))))
     End Sub
 
