@@ -145,6 +145,9 @@ Public Class SqlStore
             Dim journal = EventLog(name, args)
             If journal IsNot Nothing Then Return journal
             If name = "U4498_ARHOS_MAKE_ARH_AND_ONE_OS" OrElse name = "U4498_ARHOS_MAKE_PROTOCOL" Then Return ViolationsArchive(name, args)
+            ' VIOLATIONS_SET_PR_TO_REPORT / _UNSET_ (13.21 «Включить в ЭС» / «Исключить из ЭС») mark the violation of the passed keys
+            ' included in the ES (PR_TO_REPORT 1) or not (0), as a change of its row.
+            If name = "VIOLATIONS_SET_PR_TO_REPORT" OrElse name = "VIOLATIONS_UNSET_PR_TO_REPORT" Then args.Add(New SqlArg With {.Name = "PR_TO_REPORT", .Value = If(name = "VIOLATIONS_SET_PR_TO_REPORT", 1, 0)}) : name = "VIOLATIONS_SET_PR_TO_REPORT"
             If name = "U172_INFO_CHECK_EXIST" Then Return GasRequestExists(args)
             If name = "P788_QUERY_MAKE" OrElse name = "P788_ES_MAKE" Then Return DtMessage(name, args)
             If Text.RegularExpressions.Regex.IsMatch(name, "^F664_4_R\d_EXPORT") AndAlso procs.ContainsKey(name) AndAlso procs(name).Table = "" Then Return FiguresNotKept(procs(name))
@@ -1992,7 +1995,7 @@ Public Class SqlStore
     ''' SPR_CONFIRM_CHECK_SUMK_2 (11.27): the UK (@STATE 1 on register, 2 taken off) whose PD dated (D_DOC) up to @D_CALC (all
     ''' without one) sum (SUM_PD of their SUMK, in the contract's currency) above the contract's SUMK; SUM_PREV the excess.
     ''' OTCHET_VIOLATIONS (11.31): the violations; @PR_USER_ADD 2 those recommended by the program (PR_USER_ADD 2 or so named),
-    ''' 1 the others (entered by hand); @PR_TO_REPORT 1 those put into a message (ARJ_ID), 2 the others.
+    ''' 1 the others (entered by hand); @PR_TO_REPORT 1 those included in the ES (PR_IN, as VIOLATIONS_SELECT's), 2 the others.
     ''' STAT_OVK (11.28): per user (UID, LOGIN, UID_NAME) and register (TABLE_NAME) the records the user entered (KOL: the event
     ''' journal's additions) from @D_BEGIN to @D_END by the time of entry (@BY_DATE_ENTER 1) or by the record's own date (0:
     ''' D_REFER, D_DOC, D_PS or D_KONTR).
@@ -2038,7 +2041,7 @@ Public Class SqlStore
             Case "OTCHET_VIOLATIONS"
                 Dim recommended = take("PR_USER_ADD"), sent = take("PR_TO_REPORT")
                 rows = ReportRows(name, "VIOLATIONS", passed).Where(Function(r) (recommended Is Nothing OrElse (Normal(Cell(r, "PR_USER_ADD")) = "2" OrElse Normal(Cell(r, "PR_USER_ADD")).StartsWith("РЕКОМЕНДОВАНО")) = (recommended = "2")) AndAlso
-                                                                  (sent Is Nothing OrElse (TypeOf Cell(r, "ARJ_ID") Is DBNull) = (sent = "2")))
+                                                                  (sent Is Nothing OrElse (TypeOf Value(r, "PR_IN") Is DBNull) = (sent = "2")))
             Case "STAT_OVK"
                 Dim first = TdsType.ToDate(passed("D_BEGIN")).Date, last = TdsType.ToDate(passed("D_END")).Date, log As Table = Nothing
                 If Not tables.TryGetValue("EVENT_LOG", log) Then log = New Table()
@@ -2737,6 +2740,12 @@ Public Class SqlStore
                 rules.Add(Function(r) accepted.Contains(Normal(Cell(r, "PS_ID"))))
             End If
         End If
+        ' VIOLATIONS_SELECT @PR_TO_REPORT (the list's «Запись включена в ЭС», ЭВБК's violations): 1 the violations included in
+        ' the ES (PR_IN, Joined), 2 the others.
+        If name = "VIOLATIONS_SELECT" Then
+            Dim included = take("PR_TO_REPORT")
+            If included = "1" OrElse included = "2" Then rules.Add(Function(r) (TypeOf Value(r, "PR_IN") Is DBNull) = (included = "2"))
+        End If
         ' The search (FIND_*) sends a date as @X and @X_END (the start day again when no range is shown; NULL: open): @X is
         ' the range's start, as @X_BEG.
         If name.StartsWith("FIND_") Then
@@ -2930,6 +2939,9 @@ Public Class SqlStore
             Case "GF_FILES_ID_INFO"
                 ' A violation's document matched to an electronic copy (GF_FILES_ID kept): ticked.
                 If r.ContainsKey("VIOLATION_ID") Then Return Not TypeOf Cell(r, "GF_FILES_ID") Is DBNull
+            Case "PR_IN"
+                ' A violation's «Включено в ЭС»: 1 unless «Исключить из ЭС» took it out (PR_TO_REPORT 0); one never marked is included.
+                If r.ContainsKey("VIOLATION_ID") Then Return If(Normal(Cell(r, "PR_TO_REPORT")) = "0", DBNull.Value, CObj(1))
             Case "RESIDENTS_COUNT", "RESIDENTS_COUNT_NSET"
                 Dim members As Table = Nothing
                 If Normal(Cell(r, "GROUP_ID")) = "-1" AndAlso tables.TryGetValue("RESIDENTS", members) Then Return members.Rows.Where(Function(x) Normal(Cell(x, "BANK_ID")) = Normal(Cell(r, "BANK_ID"))).Count()
@@ -3027,8 +3039,8 @@ Public Class SqlStore
 
     ' ---------------------------------------------------------------- archives sent to the Bank of Russia (4498-У)
 
-    ''' <summary>U4498_ARHOS_MAKE_ARH_AND_ONE_OS: the violations of the passed period (@YEAR, @MONTH, @DECADE) not yet in an
-    ''' archive go into a new one (RETURN 10 when there are none, 20 past 999 archives of the day @DATE_F): a U4498_ARHOS row
+    ''' <summary>U4498_ARHOS_MAKE_ARH_AND_ONE_OS: the violations of the passed period (@YEAR, @MONTH, @DECADE) included in the
+    ''' ES (PR_IN) and not yet in an archive go into a new one (RETURN 10 when there are none, 20 past 999 archives of the day @DATE_F): a U4498_ARHOS row
     ''' with the passed values, the next ARJ_ID, the next NUM_ARJ of the day, the archive's name as the form shows it
     ''' (ARHOS, period, bank's number, day, number), the message's name (the archive's, .xml), COUNT_OS 1 and the message's
     ''' U4498_ARHOS_DETAILS row (its OS_ID, name and VIOLATIONS_COUNT), and a plain message listing
@@ -3045,7 +3057,7 @@ Public Class SqlStore
             {"YEAR", "MONTH", "DECADE"}.All(Function(k) number(Cell(r, k)) = number(Cell(a, k))) AndAlso Normal(Cell(r, "BANK_ID")) = Normal(Cell(a, "BANK_ID"))
         Dim res As CallResult
         If name = "U4498_ARHOS_MAKE_ARH_AND_ONE_OS" Then
-            Dim chosen = violations.Rows.Where(Function(r) inPeriod(r, passed) AndAlso TypeOf Cell(r, "ARJ_ID") Is DBNull).ToList()
+            Dim chosen = violations.Rows.Where(Function(r) inPeriod(r, passed) AndAlso TypeOf Cell(r, "ARJ_ID") Is DBNull AndAlso Not TypeOf Value(r, "PR_IN") Is DBNull).ToList()
             Dim day = TdsType.ToDate(passed("DATE_F")).Date
             Dim numArj = 1 + archives.Rows.Where(Function(r) Not TypeOf Cell(r, "DATE_F") Is DBNull AndAlso TdsType.ToDate(Cell(r, "DATE_F")).Date = day).
                                           Select(Function(r) number(Cell(r, "NUM_ARJ"))).DefaultIfEmpty(0).Max()

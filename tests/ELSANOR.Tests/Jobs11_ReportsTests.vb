@@ -279,6 +279,25 @@ Public Class Jobs11_ReportsTests
                         End Sub, "btnPrint_Click")
             Assert.Equal({ids(0)}, Reported("OTCHET_VIOLATIONS").Select(Function(r) CInt(r("VIOLATION_ID"))))
         Next
+        ' «Включение в ЭС»: of a UK's two violations, the one taken out of the ES (13.21 «Исключить из ЭС», as Frm4498U sends it)
+        ' is listed under «Запись не включена в ЭС», the other, never marked, under «Запись включена в ЭС».
+        Dim marked = ClientWithUK("ООО «Нарушитель ЭС»", "К-1131-3", "26020333/1481/0000/1/1")
+        Dim pair = {100D, 200D}.Select(Function(sum) CInt(Saved("VIOLATIONS_INSERT", "@UID", BCCAS.Current.User.UID, "@YEAR", "2026", "@MONTH", "04", "@DECADE", 1, "@RESIDENT_ID", marked(0),
+            "@VIOLATION_ID_ORIGINAL", 0, "@VIOLATION_TYPE", norm, "@DATE_VIOLATION", #4/8/2026#, "@DATE_DEF_VIOLATION", Date.Today, "@KOD_VAL", "840", "@SUM_VIOLATION", sum,
+            "@SPR_TYPE", "PS", "@PS_ID", marked(3), "@VIOLATION_ID", 0, "@VIOLATION_NPP", 0, "@RC", 0)("VIOLATION_ID"))).ToList()
+        Saved("VIOLATIONS_UNSET_PR_TO_REPORT", "@YEAR", "2026", "@MONTH", "04", "@RESIDENT_ID", marked(0).ToString(), "@VIOLATION_ID", pair(1).ToString(), "@VIOLATION_NPP", "0", "@RC", 0)
+        Dim byMark As New List(Of Integer())
+        For Each choice In {1, 2}
+            Dim chosen As New FrmOTCHET_VIOLATIONS()
+            Run(chosen, Sub()
+                            Field(Of ComboBox)(chosen, "cmbYear").SelectedItem = "2026"
+                            Field(Of ComboBox)(chosen, "cmbMonth").SelectedIndex = 4
+                            ChooseUK(chosen, marked(0), marked(3))
+                            Field(Of ComboBox)(chosen, "cmbPR_TO_REP").SelectedIndex = choice
+                        End Sub, "btnPrint_Click")
+            byMark.Add(Reported("OTCHET_VIOLATIONS").Select(Function(r) CInt(r("VIOLATION_ID"))).ToArray())
+        Next
+        Assert.Equal({New Integer() {pair(0)}, New Integer() {pair(1)}}, byMark)
     End Sub
 
     ' A client the selection forms list on Load (the contract kinds they list are the seeded ones).

@@ -482,6 +482,8 @@ Public Class Jobs13_BuildTests
     ' electronic VBK of the UK is written under its name and listed for the archive, which is named for the period as the
     ' first of the day; the VBK is packed into that archive in the archive folder, which is registered.
     ' 13.23 «Очистка журнала» then takes the period's archive and its lines out of the journal: the next archive is number 1 again.
+    ' The violation, never marked, is included in the ES, also once another violation of the decade, entered by hand, has
+    ' been corrected (13.22 «Изменить» → «Записать»).
     <Fact>
     Public Sub ElectronicVbk_WritesTheViolatingUksVbk()
         Dim nPs As String = Nothing, psID As Integer
@@ -492,7 +494,13 @@ Public Class Jobs13_BuildTests
         Dim violation = Insert(db.ConnectionString(), "VIOLATIONS_INSERT", "@VIOLATION_ID", "@YEAR", "2025", "@MONTH", "06", "@DECADE", 1,
                                "@RESIDENT_ID", client, "@PS_ID", psID, "@DATE_VIOLATION", New Date(2025, 6, 5),
                                "@KOD_VAL", "840", "@SUM_VIOLATION", 1000D, "@VIOLATION_TYPE", norm,
-                               "@PR_USER_ADD", "Рекомендовано системой", "@PS_IV_I_ID", 1, "@VIOLATION_NPP", 1, "@PR_TO_REPORT", 1)
+                               "@PR_USER_ADD", "Рекомендовано системой", "@PS_IV_I_ID", 1, "@VIOLATION_NPP", 1)
+        ' The one entered by hand, as the violation card saves it (Frm4498U_ADD.4.vb:73): the client's, of a 181-И norm, no UK.
+        Dim handNorm = Insert(db.ConnectionString(), "TYPES_VIOLATIONS_INSERT", "@VIOLATION_TYPE", "@N_ACCEPT_AKT", "181-И",
+                              "@D_ACCEPT_AKT", New Date(2017, 8, 16), "@N_PUNKT", "5.7", "@NAME_REGULATORY_ACT", "Инструкция 181-И")
+        Dim byHand = Insert(db.ConnectionString(), "VIOLATIONS_INSERT", "@VIOLATION_ID", "@UID", 1, "@YEAR", "2025", "@MONTH", "06", "@DECADE", 1,
+                            "@RESIDENT_ID", client, "@DATE_VIOLATION", New Date(2025, 6, 6), "@KOD_VAL", "840", "@SUM_VIOLATION", 500D,
+                            "@VIOLATION_TYPE", handNorm, "@VIOLATION_NPP", 0)
         Dim vbk = NewFolder(), archives = NewFolder()
         Dim listed As New List(Of String)
         Dim archive As String = Nothing, made As Integer() = Nothing, renumbered As String = Nothing
@@ -503,6 +511,22 @@ Public Class Jobs13_BuildTests
         Common.gPathToVBK4498U = vbk
         Common.gPathToARJ4498U_VBK = archives
         Try
+            ' Выявление нарушений: the decade chosen, the hand-entered violation's card opened («Изменить») and saved («Записать»).
+            Using answers = New ModalAnswers().
+                Answer(Of Frm4498U)(
+                    Sub(f)
+                        Dim control = Function(named As String) f.GetType().GetProperty(named, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
+                        CType(control("cmbYear"), ComboBox).SelectedItem = "2025"
+                        CType(control("cmbMonth"), ComboBox).SelectedIndex = 5
+                        CType(control("cmbDecade"), ComboBox).SelectedIndex = 0
+                        CType(control("GridVIOL"), BCCAS.Data.GridView).SetCurrentRow(New BCCAS.Data.PrimaryKey From {{"RESIDENT_ID", client}, {"VIOLATION_ID", byHand}, {"VIOLATION_NPP", 0}})
+                        Run(f, "btnEdit_Click")
+                    End Sub).
+                Answer(Of Frm4498U_ADD)(Sub(f) f.BtnAdd.PerformClick())
+                answers.Yes = True
+                Run(main, "mnu4498_Make_ES_EVBK_ESPD_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Изменения внесены в базу данных."))
+            End Using
             Using answers = New ModalAnswers().Answer(Of Frm4498U_EVBK)(
                 Sub(f)
                     f.cmbYear.SelectedItem = "2025"
@@ -530,6 +554,7 @@ Public Class Jobs13_BuildTests
             Common.gPathToVBK4498U = kept(0)
             Common.gPathToARJ4498U_VBK = kept(1)
             Rows(db.ConnectionString(), "VIOLATIONS_DELETE", "@VIOLATION_ID", violation)
+            Rows(db.ConnectionString(), "VIOLATIONS_DELETE", "@VIOLATION_ID", byHand)
         End Try
         Dim name = "VBK" & nPs.Substring(0, 8) & "_1000_0000_1_1_1000_0000.xml"
         Dim xml = File.ReadAllText(Path.Combine(vbk, name))
@@ -618,6 +643,7 @@ Public Class Jobs13_BuildTests
     ' ЭС» 1), number, date and time made, status named; «Удалить информацию ИЭС» clears the stored IES (its file, date,
     ' status, operator), and the status filter «Отправлен» lists the archive so named. An IES «принят» received then, the
     ' filter «Принят» lists the archive, but not with «Только … ИЭС об отказе в принятии ЭС»: none of its ES was refused.
+    ' A violation of the decade taken out of the ES (13.21 «Исключить из ЭС») stays out of the message and the archive.
     <Fact>
     Public Sub ViolationsMessage_WritesTheMessageAndPacksItIntoTheArchive()
         ReadBCCASSET()
@@ -630,6 +656,12 @@ Public Class Jobs13_BuildTests
         Dim violation = Insert(db.ConnectionString(), "VIOLATIONS_INSERT", "@VIOLATION_ID", "@UID", 1, "@YEAR", "2025", "@MONTH", "08", "@DECADE", 3,
                                "@RESIDENT_ID", client, "@DATE_VIOLATION", New Date(2025, 8, 25), "@KOD_VAL", "840", "@SUM_VIOLATION", 1500D,
                                "@VIOLATION_TYPE", norm, "@PS_ID", psID, "@VIOLATION_NPP", 0)
+        Dim excluded = Insert(db.ConnectionString(), "VIOLATIONS_INSERT", "@VIOLATION_ID", "@UID", 1, "@YEAR", "2025", "@MONTH", "08", "@DECADE", 3,
+                              "@RESIDENT_ID", client, "@DATE_VIOLATION", New Date(2025, 8, 26), "@KOD_VAL", "840", "@SUM_VIOLATION", 2500D,
+                              "@VIOLATION_TYPE", norm, "@PS_ID", psID, "@VIOLATION_NPP", 0)
+        ' «Исключить из ЭС» on its row, as Frm4498U.SaveSelectionOneRow sends it.
+        Rows(db.ConnectionString(), "VIOLATIONS_UNSET_PR_TO_REPORT", "@BANK_ID", 1, "@YEAR", "2025", "@MONTH", "08", "@RESIDENT_ID", client.ToString(),
+             "@VIOLATION_ID", excluded.ToString(), "@VIOLATION_NPP", "0", "@RC", 0)
         Dim bank = "Банк " & Guid.NewGuid().ToString("N").Substring(0, 6)
         Dim main = MainWindow()
         Dim kept = Common.gPathProtokol
@@ -660,12 +692,15 @@ Public Class Jobs13_BuildTests
         Dim message = XDocument.Load(Path.Combine(messages, Format(Date.Now, "dd.MM.yyyy"), osName))
         Assert.Equal("utf-8", message.Declaration.Encoding)
         Assert.Contains(message.Root.Descendants(), Function(e) CStr(e.Attribute("VIOLATION_ID")) = violation.ToString())
+        Assert.DoesNotContain(message.Root.Descendants(), Function(e) CStr(e.Attribute("VIOLATION_ID")) = excluded.ToString())
         Assert.StartsWith("ARHOS250803_", CStr(archive("ARJ_FILENAME")))
         Assert.Contains(osName, ArjListing(Path.Combine(archives, CStr(archive("ARJ_FILENAME")))))
         Dim protocol = File.ReadAllText(Directory.GetFiles(protocols, "4498U_*.txt").Single())
         Assert.Contains(nPs, protocol)
         Assert.Contains("Иванов Иван", protocol)
-        Assert.Equal(CInt(archive("ARJ_ID")), CInt(Rows(db.ConnectionString(), "VIOLATIONS_SELECT", "@RESIDENT_ID", client).Rows(0)("ARJ_ID")))
+        Dim ofClient = Rows(db.ConnectionString(), "VIOLATIONS_SELECT", "@RESIDENT_ID", client).Rows.Cast(Of DataRow).ToList()
+        Assert.Equal(CInt(archive("ARJ_ID")), CInt(ofClient.Single(Function(r) CInt(r("VIOLATION_ID")) = violation)("ARJ_ID")))
+        Assert.True(IsDBNull(ofClient.Single(Function(r) CInt(r("VIOLATION_ID")) = excluded)("ARJ_ID")))
         Dim id = CInt(archive("ARJ_ID")), arj = CStr(archive("ARJ_FILENAME"))
         Dim regnb = BCCAS.Current.Bank.REGNB.Trim
         Dim ies = NewFolder()

@@ -473,6 +473,9 @@ Public Class Jobs13_CbExchangeTests
     ' norm picked from the list of norms, are saved for the chosen period and listed; «Изменить» on the first, its sum
     ' changed in the card and «Записать»: the list the card refreshes shows it, under its own keys, with the new sum, and
     ' every other violation as it was.
+    ' 13.21 The list shows both «Включено в ЭС»; the row menu offers «Исключить из ЭС» on the second, which takes it out
+    ' (the menu then offers «Включить в ЭС», which brings it back); the edited first stays included, and the filter
+    ' «Запись включена в ЭС» lists it, «Запись не включена в ЭС» the second while it is out.
     <Fact>
     Public Sub Violations_AddedByHandIsSavedAndListed()
         Dim nPs As String = Nothing, psID As Integer
@@ -481,6 +484,7 @@ Public Class Jobs13_CbExchangeTests
                           "@D_ACCEPT_AKT", New Date(2017, 8, 16), "@N_PUNKT", "5.7", "@NAME_REGULATORY_ACT", "Инструкция 181-И")
         Dim listed As New List(Of Integer), sums As New Queue(Of String)({"4000", "3000"})
         Dim before As New Dictionary(Of Integer, Decimal), after As New Dictionary(Of Integer, Decimal), edited As Integer
+        Dim offered As New List(Of String), marks As New List(Of String), filtered As New List(Of String), other As Integer
         Dim main = MainWindow()
         FrmMDI_RESIDENTS.RefreshResidents(BCCAS.Data.RowSelect.Down, client)
         MDI.SelectDocument(MDI.MDIForm.Residents)
@@ -496,11 +500,37 @@ Public Class Jobs13_CbExchangeTests
                     Next
                     Dim first = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CDec(r.Cells("SUM_VIOLATION").Value) = 4000D AndAlso CInt(r.Cells("RESIDENT_ID").Value) = client)
                     edited = CInt(first.Cells("VIOLATION_ID").Value)
-                    grid.SetCurrentRow(New BCCAS.Data.PrimaryKey From {{"RESIDENT_ID", client}, {"VIOLATION_ID", first.Cells("VIOLATION_ID").Value}, {"VIOLATION_NPP", first.Cells("VIOLATION_NPP").Value}})
+                    Dim editedKey As New BCCAS.Data.PrimaryKey From {{"RESIDENT_ID", client}, {"VIOLATION_ID", first.Cells("VIOLATION_ID").Value}, {"VIOLATION_NPP", first.Cells("VIOLATION_NPP").Value}}
+                    other = CInt(grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CDec(r.Cells("SUM_VIOLATION").Value) = 3000D AndAlso CInt(r.Cells("RESIDENT_ID").Value) = client).Cells("VIOLATION_ID").Value)
+                    ' The two rows' «Включено в ЭС» as the list shows it: «+» marked, «-» empty.
+                    Dim shown = Sub() marks.Add(String.Join(" ", {edited, other}.Select(Function(id) If(IsDBNull(grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("VIOLATION_ID").Value) = id).Cells("PR_IN").Value), "-", "+"))))
+                    ' The row menu opened over the second violation, its «Включить/исключить» clicked.
+                    Dim toggle = Sub()
+                                     Dim row = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("VIOLATION_ID").Value) = other)
+                                     grid.SetCurrentRow(New BCCAS.Data.PrimaryKey From {{"RESIDENT_ID", client}, {"VIOLATION_ID", other}, {"VIOLATION_NPP", row.Cells("VIOLATION_NPP").Value}})
+                                     grid.CurrentCell = grid.CurrentRow.Cells("SUM_VIOLATION")
+                                     Dim cell = grid.GetCellDisplayRectangle(grid.CurrentCell.ColumnIndex, grid.CurrentCell.RowIndex, False)
+                                     f.DocumentsContextMenu.Show(grid, New Point(cell.X + cell.Width \ 2, cell.Y + cell.Height \ 2))
+                                     Dim item = Field(Of ToolStripMenuItem)(f, "menuIncludeInES")
+                                     offered.Add(item.Text)
+                                     Run(f, "DocumentsContextMenu_ItemClicked", f.DocumentsContextMenu, New ToolStripItemClickedEventArgs(item))
+                                     shown()
+                                 End Sub
+                    shown()
+                    toggle()
+                    grid.SetCurrentRow(editedKey)
                     Run(f, "btnEdit_Click")
                     For Each r In grid.Rows.Cast(Of DataGridViewRow)()
                         after(CInt(r.Cells("VIOLATION_ID").Value)) = CDec(r.Cells("SUM_VIOLATION").Value)
                     Next
+                    shown()
+                    ' «Включение в ЭС»: «Запись включена в ЭС», then «Запись не включена в ЭС»: which of the two each lists.
+                    For Each choice In {1, 2, 0}
+                        Field(Of ComboBox)(f, "cmbPR_TO_REP").SelectedIndex = choice
+                        f.BtnRunFilter.PerformClick()
+                        If choice > 0 Then filtered.Add(String.Join(" ", {edited, other}.Where(Function(id) grid.Rows.Cast(Of DataGridViewRow).Any(Function(r) CInt(r.Cells("VIOLATION_ID").Value) = id))))
+                    Next
+                    toggle()
                 End Sub).
             Answer(Of FrmQuestion)(Sub(f) f.btnAdd.PerformClick()).
             Answer(Of Frm4498U_List_TYPES_VIOLATIONS)(
@@ -531,6 +561,9 @@ Public Class Jobs13_CbExchangeTests
             End Try
             Assert.Contains(answers.Texts, Function(t) t.Contains("Нарушение добавлено в базу данных."))
         End Using
+        Assert.Equal({"Исключить из ЭС", "Включить в ЭС"}, offered)
+        Assert.Equal({"+ +", "+ -", "+ -", "+ +"}, marks)
+        Assert.Equal({edited.ToString(), other.ToString()}, filtered)
         Dim saved = Rows(db.ConnectionString(), "VIOLATIONS_SELECT", "@RESIDENT_ID", client).Rows.Cast(Of DataRow).OrderBy(Function(r) CDec(r("SUM_VIOLATION"))).ToList()
         Assert.All(saved, Sub(r) Assert.Equal({CStr(norm), "840", "01.03.2024"}, {CStr(r("VIOLATION_TYPE")), CStr(r("KOD_VAL")), CDate(r("DATE_VIOLATION")).ToString("dd.MM.yyyy")}))
         Assert.All(saved, Sub(r) Assert.Contains(CInt(r("VIOLATION_ID")), listed))
