@@ -170,6 +170,7 @@ Public Class SqlStore
             Dim details = F665Details(name, args)
             If details IsNot Nothing Then Return details
             If name = "OTCHET_OPLATA_2" Then Return PaymentsReport(args)
+            If name.StartsWith("CRP_RASPRED_") Then Return DistributionControl(name, args)
             If CheckReports.Contains(name) Then Return CheckReport(name, args)
             If name.StartsWith("PRINT_WARN_PS_") AndAlso name.EndsWith("_DETAILS") Then Return WarningDetails(name, args)
             If name = "UK_U4512_SELECT" Then Return UkExchange(name, args)
@@ -1683,6 +1684,50 @@ Public Class SqlStore
             rs.Rows.Add(rs.Columns.Select(Function(c) If(c = "NAMER", Lookup("RESIDENTS", "RESIDENT_ID", Cell(r, "RESIDENT_ID"), "NAMER"),
                                                       If(c = "N_PS" AndAlso section = "3", Lookup("PS", "PS_ID", Cell(r, "PS_ID"), "N_PS"),
                                                       If(c = "S" & graph.Groups(1).Value, DBNull.Value, Value(r, c))))).ToArray())
+        Next
+        Dim res As New CallResult()
+        res.Sets.Add(rs)
+        Return res
+    End Function
+
+    ''' <summary>CRP_RASPRED_<kind>__OPLATA_PD / __PD_OPLATA (16.27), the distribution control: the payments / PD of the
+    ''' client and contract (@RESIDENT_ID, @DOG_ID; 0 all) distributed as the kind (IMPORT/EXPORT, TOV/USL as DistributionKind
+    ''' answers it), each with its sums as the distribution lists answer them (SUMK_RASP_PD / SUMK_RASP, SUMK_OSTATOK), once per
+    ''' link (table RASPRED) with the other document's number and date (a PD's N_GTD, D_DOC; a payment's NPP, D_REFER) and the
+    ''' link's sum (SUM_RASPR_THIS_*), once with none when it has no link; @RASPRED 1 those distributed with nothing left, 2
+    ''' distributed with something left, 3 not distributed, 4 all.</summary>
+    Private Function DistributionControl(name As String, args As List(Of SqlArg)) As CallResult
+        Dim passed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+        For Each a In args
+            passed(a.Name) = a.Value
+        Next
+        Dim onPayments = name.EndsWith("__OPLATA_PD")
+        Dim own = If(onPayments, "OPL_ID", "PD_ID"), other = If(onPayments, "PD_ID", "OPL_ID")
+        Dim otherColumns = If(onPayments, {"N_GTD", "D_DOC"}, {"NPP", "D_REFER"})
+        Dim docs As Table = Nothing, others As Table = Nothing, links As Table = Nothing
+        If Not tables.TryGetValue(If(onPayments, "OPLATA", "SPR_CONFIRM"), docs) Then docs = New Table()
+        If Not tables.TryGetValue(If(onPayments, "SPR_CONFIRM", "OPLATA"), others) Then others = New Table()
+        If Not tables.TryGetValue("RASPRED", links) Then links = New Table()
+        ' The kind asked: export of goods 1, of works and services 2, import of goods 3, of works and services 4.
+        Dim kind = If(name.Contains("_USL_"), 2, 1) + If(name.Contains("_IMPORT_"), 2, 0)
+        Dim kindOf = Function(r As Dictionary(Of String, Object)) DistributionKind(If(onPayments, "DEF_RASPRED_OPLATA", "DEF_RASPRED_PD"),
+            {"KODOP", "KODD", "DIRECTION", "VID_KONTR"}.Select(Function(c) New SqlArg With {.Name = c, .Value = Value(r, c)}).ToList())
+        Dim state = Normal(If(passed.ContainsKey("RASPRED"), passed("RASPRED"), 4))
+        Dim wanted = Function(r As Dictionary(Of String, Object)) state = "4" OrElse state = If(Distributed(r) = 0, "3", If(Remainder(r) > 0, "2", "1"))
+        Dim rs As New ResultSet()
+        rs.Columns.AddRange(procs(name).Sets(0))
+        For Each r In docs.Rows.Where(Function(x) Matches(x, passed, docs) AndAlso kindOf(x) = kind AndAlso wanted(x))
+            Dim linked = links.Rows.Where(Function(l) Normal(Cell(l, own)) = Normal(Cell(r, own))).ToList()
+            ' A document with no link is listed once, without the other document.
+            If linked.Count = 0 Then linked.Add(Nothing)
+            For Each link In linked
+                Dim otherDoc = If(link Is Nothing, Nothing, others.Rows.FirstOrDefault(Function(x) Normal(Cell(x, other)) = Normal(Cell(link, other))))
+                rs.Rows.Add(rs.Columns.Select(Function(c)
+                                                  If otherColumns.Contains(c) Then Return If(otherDoc Is Nothing, DBNull.Value, Value(otherDoc, c))
+                                                  If c.StartsWith("SUM_RASPR_THIS") Then Return If(link Is Nothing, DBNull.Value, Cell(link, "SUMK"))
+                                                  Return Value(r, c)
+                                              End Function).ToArray())
+            Next
         Next
         Dim res As New CallResult()
         res.Sets.Add(rs)

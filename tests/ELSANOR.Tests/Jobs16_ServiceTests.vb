@@ -51,7 +51,10 @@ Public Class Jobs16_ServiceTests
     End Sub
     ' 16.27 Distribution control: «Печать» in window mode opens a viewer per checked kind (all four by default) and
     ' hands each its own report, in the direction its radio button chose, with the «all» distribution filter; the UK
-    ' chosen under a client's contract is the one its reports take.
+    ' chosen under a client's contract is the one its reports take. The export of goods' report lists the client's PD of
+    ' the contract (made in the 181-И card under its UK) each with its sums, once per link with the payment's number, date
+    ' and the link's sum (one without a link once); the filter «полностью» / «частично» / «не распределённые» takes the PD
+    ' with nothing left / something left / nothing distributed; on payments the payment is listed once per PD it went to.
     <Fact>
     Public Sub DistributionControl_ReportsHandedToTheirViewers()
         Dim name = "ООО «Контроль " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
@@ -60,6 +63,23 @@ Public Class Jobs16_ServiceTests
                          "@N_KONTR", "К-" & client, "@D_KONTR", New Date(2026, 1, 10))
         Dim uk = Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@NAMER", name, "@N_PS", "26051627/1000/0000/1/1",
                         "@D_PS", New Date(2026, 1, 15), "@DOG_ID", dog, "@DOG_NPP", 1)
+        ' PD of 300, 400 and 100 of goods under the UK and a payment of 500 for exported goods; 300 of it went onto the
+        ' first PD, 200 onto the second, as the distribution window links them.
+        Dim pd = {300D, 400D, 100D}.Select(Function(sum, i) Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@PD_ID", "@RESIDENT_ID", client, "@PS_ID", uk,
+            "@KODD", "01_3", "@DIRECTION", DBNull.Value, "@D_DOC", New Date(2026, 2, 1 + i), "@N_GTD", "ДТ-" & (i + 1), "@VALP", "840", "@SUMP", sum,
+            "@VALK", "840", "@SUMK", sum, "@TYPE", DBNull.Value, "@DOG_ID", DBNull.Value, "@DOG_NPP", DBNull.Value, "@PRIZ_138", "2")).ToArray()
+        Dim paid = Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@PS_ID", uk, "@DOG_ID", dog, "@DOG_NPP", 1,
+                          "@DIRECTION", "1", "@KODOP", "10100", "@NPP", "17", "@D_REFER", New Date(2026, 1, 20), "@VALK", "840", "@SUMK", 500D, "@PRIZ_138", "2")
+        Rows(db.ConnectionString(), "OPLATA_SPR_CONFIRM_RASPRED", "@RESIDENT_ID", client, "@OPL_ID", paid, "@PD_ID", pd(0), "@SUMK", 300D, "@RC", 0)
+        Rows(db.ConnectionString(), "OPLATA_SPR_CONFIRM_RASPRED", "@RESIDENT_ID", client, "@OPL_ID", paid, "@PD_ID", pd(1), "@SUMK", 200D, "@RC", 0)
+        ' A report's rows as its data source holds them, each as the given columns' text.
+        Dim listed = Function(report As Object, columns As String())
+                         Dim data = CType(GetType(CrystalDecisions.CrystalReports.Engine.ReportDocument).GetProperty("Tables", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(report), IList(Of DataTable))
+                         Return data.Single().Rows.Cast(Of DataRow)().Select(Function(r) String.Join(" ", columns.Select(
+                             Function(c) If(TypeOf r(c) Is Date, CDate(r(c)).ToString("dd.MM.yyyy"), If(IsNumeric(r(c)), CDec(r(c)).ToString("0.##"), r(c).ToString()))))).ToArray()
+                     End Function
+        Dim onPd = {"N_GTD", "SUMK_RASP", "SUMK_OSTATOK", "NPP", "D_REFER", "SUM_RASPR_THIS_OPLATA"}
+        Dim filtered As New Dictionary(Of String, String())
         Dim main = MainWindow()
         Try
             Using answers = New ModalAnswers().Answer(Of FrmOTCHET_RASPRED)(
@@ -68,6 +88,17 @@ Public Class Jobs16_ServiceTests
                     f.cmbDogovor.SelectedIndex = 1
                     f.cmbPS.SelectedIndex = f.cmbPS.FindStringExact("26051627/1000/0000/1/1")
                     f.btnPrint.PerformClick()
+                    ' The export of goods alone, again under each filter (its viewer read and closed), then on payments.
+                    f.ChkImport.Checked = False : f.ChkImportUsl.Checked = False : f.ChkExportUsl.Checked = False
+                    For Each choice In {f.RadioBtnRaspred_Full, f.RadioBtnRaspred_Part, f.RadioBtnRaspred_NotRasp, f.RadioBtnExportTov_VidOplata_PD}
+                        choice.Checked = True
+                        If choice Is f.RadioBtnExportTov_VidOplata_PD Then f.RadioBtnRaspred_All.Checked = True
+                        f.btnPrint.PerformClick()
+                        Dim viewer = Application.OpenForms.OfType(Of FrmReportViewer)().Last()
+                        filtered(choice.Name) = listed(viewer.CrystalReportViewer3.ReportSource,
+                                                       If(choice Is f.RadioBtnExportTov_VidOplata_PD, {"NPP", "SUMK_RASP_PD", "SUMK_OSTATOK", "N_GTD", "D_DOC", "SUM_RASPR_THIS_PD"}, onPd))
+                        viewer.Dispose()
+                    Next
                 End Sub)
                 Run(main, "mnuRaspredOtchet_Click")
             End Using
@@ -80,6 +111,12 @@ Public Class Jobs16_ServiceTests
             Assert.IsType(Of Raspred_EXPORT_TOV__PD_OPLATA)(shown("экспорт товаров (ПД на Платежи)"))
             Assert.IsType(Of Raspred_EXPORT_USL__PD_OPLATA)(shown("экспорт услуг (ПД на Платежи)"))
             Assert.Equal(4, FrmOTCHET_RASPRED.RASPRED)
+            Assert.Equal({"ДТ-1 300 0 17 20.01.2026 300", "ДТ-2 200 200 17 20.01.2026 200", "ДТ-3 0 100   "}, listed(shown("экспорт товаров (ПД на Платежи)"), onPd))
+            Assert.Empty(listed(shown("импорт товаров (Платежи на ПД)"), {"NPP"}))
+            Assert.Equal({"ДТ-1 300 0 17 20.01.2026 300"}, filtered("RadioBtnRaspred_Full"))
+            Assert.Equal({"ДТ-2 200 200 17 20.01.2026 200"}, filtered("RadioBtnRaspred_Part"))
+            Assert.Equal({"ДТ-3 0 100   "}, filtered("RadioBtnRaspred_NotRasp"))
+            Assert.Equal({"17 500 0 ДТ-1 01.02.2026 300", "17 500 0 ДТ-2 02.02.2026 200"}, filtered("RadioBtnExportTov_VidOplata_PD"))
         Finally
             For Each v In Application.OpenForms.OfType(Of FrmReportViewer)().ToList()
                 v.Dispose()
