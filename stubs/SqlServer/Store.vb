@@ -118,6 +118,15 @@ Public Class SqlStore
             If name = "XML_LOAD_SPR_CONFIRM_DT" Then name = "SPR_CONFIRM_INSERT"
             ' A UK's change received from the client bank (PS_MOD_LOAD_SELNEZO) is kept among the UK's changes, as the UK card keeps its own.
             If name = "PS_MOD_LOAD_SELNEZO" Then name = "UK_MOD_INSERT"
+            ' A UK received from the client bank (PS_LOAD_SELNEZO) answers the PS_ID of the client's UK of its number (FindLoaded);
+            ' a PD or currency operation received (SPR_CONFIRM_LOAD_SELNEZO, SPR_VAL_OPR_LOAD_SELNEZO) is kept as the client's under
+            ' the UK of its PS__N_PS (none when empty), as SPR_CONFIRM_INSERT and SPR_VAL_OPR_INSERT keep theirs. A UK number the
+            ' client does not hold (PS_ID 0) is not taken: RC 10.
+            If name = "PS_LOAD_SELNEZO" OrElse name = "SPR_CONFIRM_LOAD_SELNEZO" OrElse name = "SPR_VAL_OPR_LOAD_SELNEZO" Then
+                FindLoaded(name, args)
+                If Normal(args.First(Function(a) a.Name.Equals("PS_ID", StringComparison.OrdinalIgnoreCase)).Value) = "0" Then Return StatusAnswer(10)
+                If name <> "PS_LOAD_SELNEZO" Then name = name.Replace("_LOAD_SELNEZO", "_INSERT")
+            End If
             If name.StartsWith("XML_VBK_LOAD_VBK_") Then Return LoadVbk(name, args)
             If name = "PS_ALL_PEREOF" Then Return ChangeUk(args)
             If name = "XML_VBK_MOVE_SELECT" Then Return VbkToMove(args)
@@ -1073,7 +1082,8 @@ Public Class SqlStore
     ''' <summary>XML_LOAD_RESIDENTS, XML_LOAD_PS: the checks of a record of an АСВКБ file answer the record already kept
     ''' that it names, else 0 (a new one): the bank's client of the INN passed (and of the KPP, when passed), the UK of the
     ''' number passed (the client's, when the client is known) with its number and date; for a PD, the client's PD of that
-    ''' UK with the declaration number passed (its certificate SPR_ID, NPP and PD_ID), else a new certificate number.</summary>
+    ''' UK with the declaration number passed (its certificate SPR_ID, NPP and PD_ID), else a new certificate number; for a record
+    ''' received from the client bank (*_LOAD_SELNEZO), the client's UK of its number.</summary>
     Private Sub FindLoaded(name As String, args As List(Of SqlArg))
         Dim passed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
         For Each a In args
@@ -1105,10 +1115,18 @@ Public Class SqlStore
                 answer("SPR_ID", last + 1) : answer("NPP", DBNull.Value) : answer("PD_ID", DBNull.Value)
             End If
         Else
-            If Not given("PS__N_PS") OrElse Not tables.TryGetValue("PS", t) Then Return
+            ' A record received from the client bank (*_LOAD_SELNEZO) names its UK by N_PS (a UK) or PS__N_PS and is answered in
+            ' @PS_ID: that UK's, none without a number, 0 for a number the client does not hold.
+            Dim received = name.EndsWith("_LOAD_SELNEZO"), number = If(name = "PS_LOAD_SELNEZO", "N_PS", "PS__N_PS")
+            If received Then
+                If Not args.Any(Function(a) a.Name.Equals("PS_ID", StringComparison.OrdinalIgnoreCase)) Then args.Add(New SqlArg With {.Name = "PS_ID"})
+                answer("PS_ID", If(given(number), CObj(0), DBNull.Value))
+            End If
+            If Not given(number) OrElse Not tables.TryGetValue("PS", t) Then Return
             Dim found = t.Rows.FirstOrDefault(Function(r) Normal(Cell(r, "BANK_ID")) = Normal(passed("BANK_ID")) AndAlso
-                                                  Normal(Cell(r, "N_PS")) = Normal(passed("PS__N_PS")) AndAlso
+                                                  Normal(Cell(r, "N_PS")) = Normal(passed(number)) AndAlso
                                                   (Not given("RESIDENT_ID") OrElse Normal(Cell(r, "RESIDENT_ID")) = Normal(passed("RESIDENT_ID"))))
+            If found IsNot Nothing AndAlso received Then answer("PS_ID", Cell(found, "PS_ID"))
             If found IsNot Nothing Then
                 answer("PS_ID_OUT", Cell(found, "PS_ID"))
                 answer("N_PS_OUT", Cell(found, "N_PS"))

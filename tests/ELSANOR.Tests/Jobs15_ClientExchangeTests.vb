@@ -90,8 +90,10 @@ Public Class Jobs15_ClientExchangeTests
 
     ' 15.2 Обмен с ВК УВЭД → Приём информации от Клиента Банка: the client programme's file (data and schema, the bank's
     ' register number and the client's INN as its namespace) is read, its client found by the INN and its documents
-    ' counted for loading; loaded, each UK's change in it (U_PS_MOD, PS_MOD_LOAD_SELNEZO) is kept among that UK's
-    ' changes, as its card lists them.
+    ' counted for loading; loaded, each UK in it is the client's UK of its number, whatever id the client programme gave
+    ' it (PS_LOAD_SELNEZO), and each UK's change (U_PS_MOD, PS_MOD_LOAD_SELNEZO) is kept among that UK's changes, as its
+    ' card lists them; each PD certificate and currency operation (SPR_CONFIRM_LOAD_SELNEZO, SPR_VAL_OPR_LOAD_SELNEZO) is
+    ' kept as the client's under the UK it names. A UK number the client does not hold is not taken.
     <Fact>
     Public Sub ReceiveFromClient_ReadsTheClientsFile()
         Dim inn = "77" & New Random().Next(10000000, 99999999)
@@ -105,8 +107,10 @@ Public Class Jobs15_ClientExchangeTests
         uk.Columns.Add("SELECT_FLAG", GetType(Boolean))
         uk.Columns.Add("PS_ID", GetType(Integer))
         uk.Columns.Add("N_PS")
-        uk.Rows.Add(False, contract, nContract)
-        uk.Rows.Add(False, credit, nCredit)
+        ' The client programme's own ids of its UKs; the third a UK the bank does not hold.
+        uk.Rows.Add(False, 201, nContract)
+        uk.Rows.Add(False, 202, nCredit)
+        uk.Rows.Add(False, 203, "26129999/1481/0000/2/1")
         Dim changes = sent.Tables.Add("U_PS_MOD")
         ' Its dates as the load reads them (Load_PS_MOD): text, year-month-day.
         For Each c In {"PS__N_PS", "N_PS_MOD", "D_PS_MOD", "N_DOC_PEREOF", "PRIZ_PEREOF", "D_SIGN_PEREOF", "D_PRED_PEREOF", "D_END_PREV", "PS__UNI_ID", "UNI_ID", "PRIZ_D_SIGN_EQ_D_BEGIN", "PRIM", "TIP_XML"}
@@ -115,11 +119,19 @@ Public Class Jobs15_ClientExchangeTests
         changes.Rows.Add(nContract, "1", "2024-03-15", "ДС-1", "1")
         changes.Rows.Add(nCredit, "1", "2024-03-18", "ДС-7", "1")
         Dim pd = sent.Tables.Add("U_SPR_CONFIRM_ALL")
-        pd.Columns.Add("N_GTD")
-        pd.Rows.Add("10702010/010124/0000001")
+        For Each c In {"SELECT_FLAG", "SPR_ID", "N_GTD", "PS__N_PS"}
+            pd.Columns.Add(c, If(c = "SELECT_FLAG", GetType(Boolean), GetType(String)))
+        Next
+        pd.Rows.Add(False, "11", "10702010/010124/0000001", nContract)
+        pd.Rows.Add(False, "12", "10702010/010124/0000002", "26129999/1481/0000/2/1")
+        Dim vo = sent.Tables.Add("U_SPR_VAL_OPR_ALL")
+        For Each c In {"SELECT_FLAG", "SPR_ID", "N_UVED", "KODOP", "PS__N_PS"}
+            vo.Columns.Add(c, If(c = "SELECT_FLAG", GetType(Boolean), GetType(String)))
+        Next
+        vo.Rows.Add(False, "21", "5", "10100", nContract)
         sent.WriteXml(xml)
         sent.WriteXmlSchema(xml & ".s")
-        Dim counts As String = Nothing, name As String = Nothing, canLoad As Boolean
+        Dim counts As String = Nothing, name As String = Nothing, canLoad As Boolean, protocol As String = Nothing, operations As String() = Nothing
         Dim protocols = gPathProtokol, notepads = Running("notepad.exe")
         gPathProtokol = Path.GetTempPath()
         Try
@@ -132,28 +144,55 @@ Public Class Jobs15_ClientExchangeTests
                     canLoad = f.btnLoad.Enabled
                     f.chkLoad.Checked = True
                     f.ChkPS.Checked = True
+                    f.ChkSPR_CONFIRM.Checked = True
+                    f.ChkSPR_VAL_OPR.Checked = True
                     Run(f, "btnLoad_Click", f, EventArgs.Empty)
                 End Sub)
                 Run(main, "mnuImportFromClient_Click")
                 Assert.Contains("Действия по приёму информации из XML-файла завершены.", Assert.Single(answers.Texts))
             End Using
-            ' The protocol the program opens in notepad: notepad closed, the protocol deleted.
-            File.Delete(Started("notepad.exe", notepads).Last())
+            ' The protocol the program opens in notepad: notepad closed, the protocol read and deleted.
+            Dim opened = Started("notepad.exe", notepads).Last()
+            protocol = File.ReadAllText(opened, Text.Encoding.Default)
+            File.Delete(opened)
+            ' The client's currency operations («Валютные операции» of the main window, the client current).
+            ShowMain(main)
+            FrmMDI_RESIDENTS.RefreshResidents(BCCAS.Data.RowSelect.Down, client)
+            MDI.SelectDocument(MDI.MDIForm.Residents)
+            Run(main, "mnuVO_Click")
+            operations = CType(DirectCast(main.GetMDIForm(MDI.MDIForm.VO), FrmMDI_VO).Table, DataGridView).Rows.Cast(Of DataGridViewRow).
+                Select(Function(r) Convert.ToString(r.Cells("N_UVED").Value) & " " & Convert.ToString(r.Cells("N_PS").Value)).ToArray()
         Finally
             CloseMainWindow()
             gPathProtokol = protocols
             File.Delete(xml)
             File.Delete(xml & ".s")
         End Try
-        Assert.Equal("2/1", counts)
+        Assert.Equal("3/2", counts)
         Assert.Equal("ООО «Участник ВЭД»", name)
         Assert.True(canLoad)
+        ' The protocol: the UK and the PD of a UK number the client does not hold not taken.
+        Assert.Contains("УК № 26129999/1481/0000/2/1 - не принят (код ", protocol)
+        Assert.Contains("Справка о ПД ID 12 - не принята (код ", protocol)
+        ' The currency operation received, under its UK.
+        Assert.Equal({"5 " & nContract}, operations)
         ' The UK cards' «Сведения о внесении изменений»: the change received, with its number, date and document.
         For Each seen In {(CType(New FrmUK_Contract(Action.Edit, client, contract), Form), "1 15.03.2024 ДС-1 1"), (New FrmUK_Credit(Action.Edit, client, credit), "1 18.03.2024 ДС-7 1")}
             Using card = seen.Item1
                 Assert.Equal({seen.Item2}, CType(Jobs06_UkMoreTests.Field(card, "gridPereof"), DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join(" ", {"N_PS_MOD", "D_PS_MOD", "N_DOC_PEREOF", "PRIZ_PEREOF"}.Select(Function(c) r.Cells(c).FormattedValue))).ToArray())
             End Using
         Next
+        ' The contract UK card's section III (its PD): the PD received under it.
+        Dim listed As String() = Nothing
+        Using answers = New ModalAnswers().Answer(Of FrmUK_Contract)(
+                Sub(f)
+                    CType(Jobs06_UkMoreTests.Field(f, "cmbVBKSection"), ComboBox).SelectedValue = "R3"
+                    listed = CType(Jobs06_UkMoreTests.Field(f, "gridPD"), DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) Convert.ToString(r.Cells("N_GTD").Value)).ToArray()
+                    f.Close()
+                End Sub), card = New FrmUK_Contract(Action.Edit, client, contract)
+            card.ShowDialog()
+        End Using
+        Assert.Equal({"10702010/010124/0000001"}, listed)
     End Sub
 
     ' 15.3 Обмен с ВК УВЭД → Что такое ВК УВЭД ?: the description beside the programme is handed to the system's
