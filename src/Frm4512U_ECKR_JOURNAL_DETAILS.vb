@@ -498,6 +498,9 @@ Public Class Frm4512U_ECKR_JOURNAL_DETAILS
     Private Sub FillFieldsCurEM()
         ' *** Заполнение полей текущего ЭККР
         CurrentNPP_ID = 0
+        ' The upload path is cleared for each row shown, so a row with no stored receipt sends
+        ' none instead of the receipt of the row shown before it.
+        strFULLNAME_FILE_FOR_DB = ""
 
 
         If GridDoc.CurrentRowIndex >= 0 And GridDocCount > 0 Then

@@ -439,6 +439,9 @@ Public Class Frm4512U_ECVT_JOURNAL_DETAILS
 
     Private Sub FillFieldsCurEM()
         CurrentNPP_ID = 0
+        ' The upload path is cleared for each row shown, so a row with no stored receipt sends
+        ' none instead of the receipt of the row shown before it.
+        strFULLNAME_FILE_FOR_DB = ""
         If GridDoc.CurrentRowIndex >= 0 And GridDocCount > 0 Then
             CurrentNPP_ID = GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "NPP_ID"))
 

@@ -408,6 +408,9 @@ Public Class Frm4512U_ESVT_JOURNAL_DETAILS
 
         ' This is reset first so GridDoc_Paint skips repositioning when no row is current.
         CurrentNPP_ID = 0
+        ' The upload path is cleared for each row shown, so a row with no stored receipt sends
+        ' none instead of the receipt of the row shown before it.
+        strFULLNAME_FILE_FOR_DB = ""
         If GridDoc.CurrentRowIndex >= 0 And GridDocCount > 0 Then
 
             CurrentNPP_ID = GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "NPP_ID"))

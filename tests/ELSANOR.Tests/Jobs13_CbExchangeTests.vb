@@ -293,8 +293,15 @@ Public Class Jobs13_CbExchangeTests
         Dim copy = Rows(db.ConnectionString(), "GRAFIC_FILES_SELECT_BY_ID", "@RESIDENT_ID", client, "@FILES_ID", filesID).Rows(0)
         Assert.Equal(name, CStr(copy("EC4512U")))
         Assert.Contains(name, File.ReadAllText(Directory.GetFiles(protocols, "ECVT*.txt").Single(), Text.Encoding.Default))
-        File.WriteAllText(Path.Combine(folder, name & "." & [GLOBAL].gExpUKEP), "signature")
+        ' Both copies signed: the archive holds the two.
+        For Each signed In {name, paymentName}
+            File.WriteAllText(Path.Combine(folder, signed & "." & [GLOBAL].gExpUKEP), "signature")
+        Next
         Dim archives = NewFolder(), texts As New List(Of String), shown As String = Nothing
+        ' 13.15 «Детализация»: the first copy is saved accepted with the FTS receipt picked; the second, shown next, saved
+        ' refused keeps no receipt (not the first's).
+        Dim receipt = Path.Combine(NewFolder(), "EC26120001_receipt.xml"), fileID As Integer, copies As Integer() = Nothing
+        File.WriteAllText(receipt, "<KVIT/>")
         main = MainWindow()
         Dim kept = {Common.gPathToECC4512U_KA_Secret, Common.gPathToECC4512U_ARJ, gPathTemp, Common.gPathProtokol}
         Common.gPathProtokol = protocols
@@ -315,13 +322,26 @@ Public Class Jobs13_CbExchangeTests
                 texts.AddRange(answers.Texts)
             End Using
             Dim arj = Path.GetFileName(Directory.GetFiles(archives).Single())
-            Using answers = New ModalAnswers().Answer(Of Frm4512U_ECVT_JOURNAL)(
-                Sub(f)
-                    Dim rows = Field(Of DataSet)(f, "DS").Tables(0).Rows.Cast(Of DataRow).ToList()
-                    Dim i = rows.FindIndex(Function(r) CStr(r("ARJFILENAME")) = arj)
-                    f.GridDoc.CurrentRowIndex = i
-                    shown = Format(rows(i)("DATE_O"), "dd.MM.yyyy") & " " & f.tbDATE_O.Text
-                End Sub)
+            Using answers = New ModalAnswers().
+                Answer(Of Frm4512U_ECVT_JOURNAL)(
+                    Sub(f)
+                        Dim rows = Field(Of DataSet)(f, "DS").Tables(0).Rows.Cast(Of DataRow).ToList()
+                        Dim i = rows.FindIndex(Function(r) CStr(r("ARJFILENAME")) = arj)
+                        f.GridDoc.CurrentRowIndex = i
+                        shown = Format(rows(i)("DATE_O"), "dd.MM.yyyy") & " " & f.tbDATE_O.Text
+                        fileID = CInt(rows(i)("FILE_ID"))
+                        f.btnEdit.PerformClick()
+                    End Sub).
+                Answer(Of Frm4512U_ECVT_JOURNAL_DETAILS)(
+                    Sub(f)
+                        copies = Field(Of DataSet)(f, "DS").Tables(0).Rows.Cast(Of DataRow).Select(Function(r) CInt(r("NPP_ID"))).ToArray()
+                        f.tbReplyFile.Text = receipt
+                        f.cmbStatus_Check.SelectedIndex = 2
+                        f.btnSave.PerformClick()
+                        f.GridDoc.CurrentRowIndex = 1
+                        f.cmbStatus_Check.SelectedIndex = 1
+                        f.btnSave.PerformClick()
+                    End Sub)
                 Run(main, "mnuEСVT_Journal_Click")
                 texts.AddRange(answers.Texts)
             End Using
@@ -334,6 +354,9 @@ Public Class Jobs13_CbExchangeTests
         End Try
         Assert.DoesNotContain(texts, Function(t) t.Contains("Ошибка"))
         Assert.Matches("^(\d\d\.\d\d\.\d{4}) \1$", shown)
+        Dim saved = Rows(db.ConnectionString(), "U4512_ECVT_DETAILS_SELECT_BY_FILE_ID", "@FILE_ID", fileID).Rows.Cast(Of DataRow).ToList()
+        Assert.Equal({Path.GetFileName(receipt) & "|0|True", "|1|False"},
+                     copies.Select(Function(n) saved.Single(Function(r) CInt(r("NPP_ID")) = n)).Select(Function(r) r("REPLY_FILENAME").ToString() & "|" & r("STATUS_CHECK").ToString() & "|" & (Not IsDBNull(r("REPLY"))).ToString()))
     End Sub
 
     ' 13.2 4512-У → ЭСВТ → Формирование архивных файлов: the signed messages are listed and packed into the day's
