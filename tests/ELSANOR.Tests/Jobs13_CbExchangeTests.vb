@@ -298,7 +298,7 @@ Public Class Jobs13_CbExchangeTests
             File.WriteAllText(Path.Combine(folder, signed & "." & [GLOBAL].gExpUKEP), "signature")
         Next
         Dim archives = NewFolder(), texts As New List(Of String), shown As String = Nothing
-        ' 13.15 «Детализация»: the first copy is saved accepted with the FTS receipt picked; the second, shown next, saved
+        ' 13.11 «Детализация»: the first copy is saved accepted with the FTS receipt picked; the second, shown next, saved
         ' refused keeps no receipt (not the first's).
         Dim receipt = Path.Combine(NewFolder(), "EC26120001_receipt.xml"), fileID As Integer, copies As Integer() = Nothing
         File.WriteAllText(receipt, "<KVIT/>")

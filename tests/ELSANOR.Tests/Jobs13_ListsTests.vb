@@ -137,6 +137,10 @@ Public Class Jobs13_ListsTests
                              "@TYPE_SAVE", 2, "@PATH", DBNull.Value, "@NAME_FILE", "loan.pdf", "@PIC", pdf, "@EXTENSION", "PDF", "@NAME_DOC", "Кредитный договор",
                              "@DOCUMENT_NUMBER", "L-1", "@DOCUMENT_DATE", New Date(2024, 1, 15), "@DOCUMENT_PART_NUMBER", 1, "@UID", BCCAS.Current.User.UID)
         Next
+        ' The agreement's second part: a second ЭККР of the credit agreement.
+        Insert(db.ConnectionString(), "GRAFIC_FILES_INSERT", "@FILES_ID", "@RESIDENT_ID", client, "@TYPE_DOC", "PS", "@PS_ID", psID,
+               "@TYPE_SAVE", 2, "@PATH", DBNull.Value, "@NAME_FILE", "loan2.pdf", "@PIC", pdf, "@EXTENSION", "PDF", "@NAME_DOC", "Кредитный договор",
+               "@DOCUMENT_NUMBER", "L-1", "@DOCUMENT_DATE", New Date(2024, 1, 15), "@DOCUMENT_PART_NUMBER", 2, "@UID", BCCAS.Current.User.UID)
         Dim bare = ClientWithCreditUk("", 0), folder = NewFolder(), protocols = NewFolder(), listed As New List(Of String)
         Dim main = MainWindow()
         Dim keptProtocols = Common.gPathProtokol
@@ -165,13 +169,20 @@ Public Class Jobs13_ListsTests
             CloseMainWindow()
             Common.gPathProtokol = keptProtocols
         End Try
-        Assert.Equal({nPs}, listed)
+        Assert.Equal({nPs, nPs}, listed)
         Dim name = VK.MakeECFileName(nPs, "0000", "20240115", "000001", "PDF")
         Assert.Equal(pdf, File.ReadAllBytes(Path.Combine(folder, name)))
         Dim copy = Rows(db.ConnectionString(), "GRAFIC_FILES_SELECT_BY_ID", "@RESIDENT_ID", client, "@FILES_ID", filesID).Rows(0)
         Assert.Equal(name, CStr(copy("EC4512U")))
-        File.WriteAllText(Path.Combine(folder, name & "." & [GLOBAL].gExpUKEP), "signature")
+        ' Both copies signed: the archive holds the two.
+        For Each signed In Directory.GetFiles(folder)
+            File.WriteAllText(signed & "." & [GLOBAL].gExpUKEP, "signature")
+        Next
         Dim archives = NewFolder(), texts As New List(Of String), shown As String = Nothing
+        ' 13.15 «Детализация»: the first copy is saved accepted with the FTS receipt picked; the second, shown next, saved
+        ' refused keeps no receipt (not the first's).
+        Dim receipt = Path.Combine(NewFolder(), "EK26120001_receipt.xml"), fileID As Integer, copies As Integer() = Nothing
+        File.WriteAllText(receipt, "<KVIT/>")
         main = MainWindow()
         Dim kept = {Common.gPathToECK4512U_KA_Secret, Common.gPathToECK4512U_ARJ, gPathTemp}
         Common.gPathToECK4512U_KA_Secret = folder
@@ -191,13 +202,26 @@ Public Class Jobs13_ListsTests
                 texts.AddRange(answers.Texts)
             End Using
             Dim arj = Path.GetFileName(Directory.GetFiles(archives).Single())
-            Using answers = New ModalAnswers().Answer(Of Frm4512U_ECKR_JOURNAL)(
-                Sub(f)
-                    Dim rows = Field(Of DataSet)(f, "DS").Tables(0).Rows.Cast(Of DataRow).ToList()
-                    Dim i = rows.FindIndex(Function(r) CStr(r("ARJFILENAME")) = arj)
-                    f.GridDoc.CurrentRowIndex = i
-                    shown = Format(rows(i)("DATE_O"), "dd.MM.yyyy") & " " & f.tbDATE_O.Text
-                End Sub)
+            Using answers = New ModalAnswers().
+                Answer(Of Frm4512U_ECKR_JOURNAL)(
+                    Sub(f)
+                        Dim rows = Field(Of DataSet)(f, "DS").Tables(0).Rows.Cast(Of DataRow).ToList()
+                        Dim i = rows.FindIndex(Function(r) CStr(r("ARJFILENAME")) = arj)
+                        f.GridDoc.CurrentRowIndex = i
+                        shown = Format(rows(i)("DATE_O"), "dd.MM.yyyy") & " " & f.tbDATE_O.Text
+                        fileID = CInt(rows(i)("FILE_ID"))
+                        f.btnEdit.PerformClick()
+                    End Sub).
+                Answer(Of Frm4512U_ECKR_JOURNAL_DETAILS)(
+                    Sub(f)
+                        copies = Field(Of DataSet)(f, "DS").Tables(0).Rows.Cast(Of DataRow).Select(Function(r) CInt(r("NPP_ID"))).ToArray()
+                        f.tbReplyFile.Text = receipt
+                        f.cmbStatus_Check.SelectedIndex = 2
+                        f.btnSave.PerformClick()
+                        f.GridDoc.CurrentRowIndex = 1
+                        f.cmbStatus_Check.SelectedIndex = 1
+                        f.btnSave.PerformClick()
+                    End Sub)
                 Run(main, "mnuEСKR_Journal_Click")
                 texts.AddRange(answers.Texts)
             End Using
@@ -209,6 +233,9 @@ Public Class Jobs13_ListsTests
         End Try
         Assert.DoesNotContain(texts, Function(t) t.Contains("Ошибка"))
         Assert.Matches("^(\d\d\.\d\d\.\d{4}) \1$", shown)
+        Dim saved = Rows(db.ConnectionString(), "U4512_ECKR_DETAILS_SELECT_BY_FILE_ID", "@FILE_ID", fileID).Rows.Cast(Of DataRow).ToList()
+        Assert.Equal({Path.GetFileName(receipt) & "|0|True", "|1|False"},
+                     copies.Select(Function(n) saved.Single(Function(r) CInt(r("NPP_ID")) = n)).Select(Function(r) r("REPLY_FILENAME").ToString() & "|" & r("STATUS_CHECK").ToString() & "|" & (Not IsDBNull(r("REPLY"))).ToString()))
     End Sub
 
     ' 13.6 4512-У → ЭСКР → Формирование архивных файлов, then 13.7 Журнал регистрации архивных файлов: the signed
