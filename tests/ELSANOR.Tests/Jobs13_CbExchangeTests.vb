@@ -364,12 +364,14 @@ Public Class Jobs13_CbExchangeTests
     ' answers the new header's FILE_ID; the detail names the UK of the message).
     <Fact>
     Public Sub EsvtArchive_PacksTheMessages()
-        Dim nPs As String = Nothing, psID As Integer
+        Dim nPs As String = Nothing, psID As Integer, otherPs As String = Nothing, otherID As Integer
         ClientWithUk(nPs, psID)
+        ClientWithUk(otherPs, otherID)
         Dim messages = NewFolder(), archives = NewFolder(), protocols = NewFolder()
         ReadBCCASSET()
-        Dim message = Path.Combine(messages, VK.MakeXMlFileName_138(nPs))
+        Dim message = Path.Combine(messages, VK.MakeXMlFileName_138(nPs)), other = Path.Combine(messages, VK.MakeXMlFileName_138(otherPs))
         File.WriteAllText(message, "<TRANSPORT/>")
+        File.WriteAllText(other, "<TRANSPORT/>")
         Dim before = Rows(db.ConnectionString(), "U4512_ESVT_SELECT").Rows.Count
         Dim listed As New List(Of String)
         Dim main = MainWindow()
@@ -397,17 +399,21 @@ Public Class Jobs13_CbExchangeTests
             Common.gPathToESC4512U_ARJ = kept(1)
             Common.gPathProtokol = kept(2)
         End Try
-        Assert.Equal({Path.GetFileName(message)}, listed)
+        Assert.Equal({Path.GetFileName(message), Path.GetFileName(other)}.OrderBy(Function(x) x), listed.OrderBy(Function(x) x))
         Assert.Contains(Path.GetFileName(message), ArjListing(Directory.GetFiles(archives).Single()))
         Dim journal = Rows(db.ConnectionString(), "U4512_ESVT_SELECT").Rows
         Assert.Equal(before + 1, journal.Count)
         Dim header = journal(journal.Count - 1)
         Assert.Equal(Path.GetFileName(Directory.GetFiles(archives).Single()), CStr(header("ARJFILENAME")))
-        Dim details = Rows(db.ConnectionString(), "U4512_ESVT_DETAILS_SELECT_BY_FILE_ID", "@FILE_ID", header("FILE_ID")).Rows
-        Assert.Equal(psID, CInt(details.Cast(Of DataRow).Single()("PS_ID")))
+        Dim details = Rows(db.ConnectionString(), "U4512_ESVT_DETAILS_SELECT_BY_FILE_ID", "@FILE_ID", header("FILE_ID")).Rows.Cast(Of DataRow).ToList()
+        Assert.Equal({psID, otherID}.OrderBy(Function(x) x), details.Select(Function(r) CInt(r("PS_ID"))).OrderBy(Function(x) x))
         ' 13.3 Журнал регистрации архивных файлов → «Детализация»: the archive's message is shown in the fields; the journal
-        ' of FTS receipts lists it, for the archive's number, with its archive.
+        ' of FTS receipts lists it, for the archive's number, with its archive. The other UK's message, shown next and saved
+        ' refused, keeps no receipt (not the one just stored with the first).
         Dim detailed As New List(Of String), received As New List(Of String)
+        Dim at = details.FindIndex(Function(r) CStr(r("N_PC")) = nPs) + 1
+        Dim receipt = Path.Combine(NewFolder(), "ES26120001_receipt.xml")
+        File.WriteAllText(receipt, "<KVIT/>")
         main = MainWindow()
         Try
             Using answers = New ModalAnswers().
@@ -420,11 +426,16 @@ Public Class Jobs13_CbExchangeTests
                 Answer(Of Frm4512U_ESVT_JOURNAL_DETAILS)(
                     Sub(f)
                         ' «Статус ЭСВТ» names the message's status, also once «Сохранить» stores the receipt of acceptance chosen.
-                        Dim shown = Sub() detailed.AddRange(Field(Of DataSet)(f, "DS").Tables(0).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("N_PC")) & "|" & f.LbCount.Text & "|" & r("STATUS_CHECK_DESCR").ToString()))
+                        Dim shown = Sub() detailed.AddRange(Field(Of DataSet)(f, "DS").Tables(0).Rows.Cast(Of DataRow).Where(Function(r) CStr(r("N_PC")) = nPs).Select(Function(r) CStr(r("N_PC")) & "|" & f.LbCount.Text & "|" & r("STATUS_CHECK_DESCR").ToString()))
+                        f.GridDoc.CurrentRowIndex = at - 1
                         shown()
+                        f.tbReplyFile.Text = receipt
                         f.cmbStatus_Check.SelectedIndex = 2
                         f.btnSave.PerformClick()
                         shown()
+                        f.GridDoc.CurrentRowIndex = details.FindIndex(Function(r) CStr(r("N_PC")) = otherPs)
+                        f.cmbStatus_Check.SelectedIndex = 1
+                        f.btnSave.PerformClick()
                     End Sub).
                 Answer(Of Frm4512U_ESVT_JOURNAL_KVIT_RECEIVE)(
                     Sub(f)
@@ -440,9 +451,12 @@ Public Class Jobs13_CbExchangeTests
         Finally
             CloseMainWindow()
         End Try
-        Assert.Equal({nPs & "|1 / 1|Отправлено (ожидает квитанции о принятии/непринятии)", nPs & "|1 / 1|Получена квитанция о принятии"}, detailed)
+        Assert.Equal({nPs & "|" & at & " / 2|Отправлено (ожидает квитанции о принятии/непринятии)", nPs & "|" & at & " / 2|Получена квитанция о принятии"}, detailed)
         Assert.Contains(nPs & "|" & CStr(header("ARJFILENAME")) & "|" & CStr(header("NUM_F")), received)
         Assert.All(received, Function(r) r.EndsWith("|" & CStr(header("NUM_F"))))
+        Dim saved = Rows(db.ConnectionString(), "U4512_ESVT_DETAILS_SELECT_BY_FILE_ID", "@FILE_ID", header("FILE_ID")).Rows.Cast(Of DataRow).ToList()
+        Assert.Equal({Path.GetFileName(receipt) & "|0|True", "|1|False"},
+                     {nPs, otherPs}.Select(Function(n) saved.Single(Function(r) CStr(r("N_PC")) = n)).Select(Function(r) r("REPLY_FILENAME").ToString() & "|" & r("STATUS_CHECK").ToString() & "|" & (Not IsDBNull(r("REPLY"))).ToString()))
     End Sub
 
     ' 13.21 4498-У → Выявление нарушений: detection for the chosen period is run and its violations listed, those of
