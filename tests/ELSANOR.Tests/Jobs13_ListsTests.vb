@@ -243,17 +243,24 @@ Public Class Jobs13_ListsTests
     ' (U4512_ESKR_SELECT answers every column the journal reads).
     <Fact>
     Public Sub EskrArchive_IsShownInTheJournal()
-        Dim nPs As String = Nothing, psID As Integer
+        Dim nPs As String = Nothing, psID As Integer, otherPs As String = Nothing
         ClientWithCreditUk(nPs, psID)
+        ClientWithCreditUk(otherPs, 0)
         Dim messages = NewFolder(), archives = NewFolder(), protocols = NewFolder()
         ReadBCCASSET()
-        File.WriteAllText(Path.Combine(messages, VK.MakeXMlFileName_138(nPs)), "<TRANSPORT/>")
+        For Each uk In {nPs, otherPs}
+            File.WriteAllText(Path.Combine(messages, VK.MakeXMlFileName_138(uk)), "<TRANSPORT/>")
+        Next
         Dim main = MainWindow()
         Dim kept = {Common.gPathToESK4512U_KA_Secret, Common.gPathToESK4512U_ARJ, Common.gPathProtokol}
         Common.gPathToESK4512U_KA_Secret = messages
         Common.gPathToESK4512U_ARJ = archives
         Common.gPathProtokol = protocols
         Dim shown As String = Nothing, texts As List(Of String) = Nothing
+        ' 13.7 «Детализация»: the first UK's message is saved accepted with the FNS receipt picked; the other's, shown next, saved
+        ' refused keeps no receipt (not the first's).
+        Dim receipt = Path.Combine(NewFolder(), "EK26120002_receipt.xml"), fileID As Integer
+        File.WriteAllText(receipt, "<KVIT/>")
         Try
             Using answers = New ModalAnswers().Answer(Of Frm4512U_ESKR_ARJ)(
                 Sub(f)
@@ -268,13 +275,27 @@ Public Class Jobs13_ListsTests
                 texts = answers.Texts.ToList()
             End Using
             Dim arj = Path.GetFileName(Directory.GetFiles(archives).Single())
-            Using answers = New ModalAnswers().Answer(Of Frm4512U_ESKR_JOURNAL)(
-                Sub(f)
-                    Dim rows = Field(Of DataSet)(f, "DS").Tables(0).Rows.Cast(Of DataRow).ToList()
-                    Dim i = rows.FindIndex(Function(r) CStr(r("ARJFILENAME")) = arj)
-                    f.GridDoc.CurrentRowIndex = i
-                    shown = Format(rows(i)("DATE_O"), "dd.MM.yyyy") & " " & f.tbDATE_O.Text
-                End Sub)
+            Using answers = New ModalAnswers().
+                Answer(Of Frm4512U_ESKR_JOURNAL)(
+                    Sub(f)
+                        Dim rows = Field(Of DataSet)(f, "DS").Tables(0).Rows.Cast(Of DataRow).ToList()
+                        Dim i = rows.FindIndex(Function(r) CStr(r("ARJFILENAME")) = arj)
+                        f.GridDoc.CurrentRowIndex = i
+                        shown = Format(rows(i)("DATE_O"), "dd.MM.yyyy") & " " & f.tbDATE_O.Text
+                        fileID = CInt(rows(i)("FILE_ID"))
+                        f.btnEdit.PerformClick()
+                    End Sub).
+                Answer(Of Frm4512U_ESKR_JOURNAL_DETAILS)(
+                    Sub(f)
+                        Dim at = {nPs, otherPs}.Select(Function(uk) Field(Of DataSet)(f, "DS").Tables(0).Rows.Cast(Of DataRow).ToList().FindIndex(Function(r) CStr(r("N_PC")) = uk)).ToArray()
+                        f.GridDoc.CurrentRowIndex = at(0)
+                        f.tbReplyFile.Text = receipt
+                        f.cmbStatus_Check.SelectedIndex = 2
+                        f.btnSave.PerformClick()
+                        f.GridDoc.CurrentRowIndex = at(1)
+                        f.cmbStatus_Check.SelectedIndex = 1
+                        f.btnSave.PerformClick()
+                    End Sub)
                 Run(main, "mnuESKR_Journal_Click")
                 texts.AddRange(answers.Texts)
             End Using
@@ -286,6 +307,9 @@ Public Class Jobs13_ListsTests
         End Try
         Assert.DoesNotContain(texts, Function(t) t.Contains("Ошибка"))
         Assert.Matches("^(\d\d\.\d\d\.\d{4}) \1$", shown)
+        Dim saved = Rows(db.ConnectionString(), "U4512_ESKR_DETAILS_SELECT_BY_FILE_ID", "@FILE_ID", fileID).Rows.Cast(Of DataRow).ToList()
+        Assert.Equal({Path.GetFileName(receipt) & "|0|True", "|1|False"},
+                     {nPs, otherPs}.Select(Function(n) saved.Single(Function(r) CStr(r("N_PC")) = n)).Select(Function(r) r("REPLY_FILENAME").ToString() & "|" & r("STATUS_CHECK").ToString() & "|" & (Not IsDBNull(r("REPLY"))).ToString()))
     End Sub
 
 End Class
