@@ -293,8 +293,15 @@ Public Class Jobs13_CbExchangeTests
         Dim copy = Rows(db.ConnectionString(), "GRAFIC_FILES_SELECT_BY_ID", "@RESIDENT_ID", client, "@FILES_ID", filesID).Rows(0)
         Assert.Equal(name, CStr(copy("EC4512U")))
         Assert.Contains(name, File.ReadAllText(Directory.GetFiles(protocols, "ECVT*.txt").Single(), Text.Encoding.Default))
-        File.WriteAllText(Path.Combine(folder, name & "." & [GLOBAL].gExpUKEP), "signature")
+        ' Both copies signed: the archive holds the two.
+        For Each signed In {name, paymentName}
+            File.WriteAllText(Path.Combine(folder, signed & "." & [GLOBAL].gExpUKEP), "signature")
+        Next
         Dim archives = NewFolder(), texts As New List(Of String), shown As String = Nothing
+        ' 13.11 «Детализация»: the first copy is saved accepted with the FTS receipt picked; the second, shown next, saved
+        ' refused keeps no receipt (not the first's).
+        Dim receipt = Path.Combine(NewFolder(), "EC26120001_receipt.xml"), fileID As Integer, copies As Integer() = Nothing
+        File.WriteAllText(receipt, "<KVIT/>")
         main = MainWindow()
         Dim kept = {Common.gPathToECC4512U_KA_Secret, Common.gPathToECC4512U_ARJ, gPathTemp, Common.gPathProtokol}
         Common.gPathProtokol = protocols
@@ -315,13 +322,26 @@ Public Class Jobs13_CbExchangeTests
                 texts.AddRange(answers.Texts)
             End Using
             Dim arj = Path.GetFileName(Directory.GetFiles(archives).Single())
-            Using answers = New ModalAnswers().Answer(Of Frm4512U_ECVT_JOURNAL)(
-                Sub(f)
-                    Dim rows = Field(Of DataSet)(f, "DS").Tables(0).Rows.Cast(Of DataRow).ToList()
-                    Dim i = rows.FindIndex(Function(r) CStr(r("ARJFILENAME")) = arj)
-                    f.GridDoc.CurrentRowIndex = i
-                    shown = Format(rows(i)("DATE_O"), "dd.MM.yyyy") & " " & f.tbDATE_O.Text
-                End Sub)
+            Using answers = New ModalAnswers().
+                Answer(Of Frm4512U_ECVT_JOURNAL)(
+                    Sub(f)
+                        Dim rows = Field(Of DataSet)(f, "DS").Tables(0).Rows.Cast(Of DataRow).ToList()
+                        Dim i = rows.FindIndex(Function(r) CStr(r("ARJFILENAME")) = arj)
+                        f.GridDoc.CurrentRowIndex = i
+                        shown = Format(rows(i)("DATE_O"), "dd.MM.yyyy") & " " & f.tbDATE_O.Text
+                        fileID = CInt(rows(i)("FILE_ID"))
+                        f.btnEdit.PerformClick()
+                    End Sub).
+                Answer(Of Frm4512U_ECVT_JOURNAL_DETAILS)(
+                    Sub(f)
+                        copies = Field(Of DataSet)(f, "DS").Tables(0).Rows.Cast(Of DataRow).Select(Function(r) CInt(r("NPP_ID"))).ToArray()
+                        f.tbReplyFile.Text = receipt
+                        f.cmbStatus_Check.SelectedIndex = 2
+                        f.btnSave.PerformClick()
+                        f.GridDoc.CurrentRowIndex = 1
+                        f.cmbStatus_Check.SelectedIndex = 1
+                        f.btnSave.PerformClick()
+                    End Sub)
                 Run(main, "mnuEСVT_Journal_Click")
                 texts.AddRange(answers.Texts)
             End Using
@@ -334,6 +354,9 @@ Public Class Jobs13_CbExchangeTests
         End Try
         Assert.DoesNotContain(texts, Function(t) t.Contains("Ошибка"))
         Assert.Matches("^(\d\d\.\d\d\.\d{4}) \1$", shown)
+        Dim saved = Rows(db.ConnectionString(), "U4512_ECVT_DETAILS_SELECT_BY_FILE_ID", "@FILE_ID", fileID).Rows.Cast(Of DataRow).ToList()
+        Assert.Equal({Path.GetFileName(receipt) & "|0|True", "|1|False"},
+                     copies.Select(Function(n) saved.Single(Function(r) CInt(r("NPP_ID")) = n)).Select(Function(r) r("REPLY_FILENAME").ToString() & "|" & r("STATUS_CHECK").ToString() & "|" & (Not IsDBNull(r("REPLY"))).ToString()))
     End Sub
 
     ' 13.2 4512-У → ЭСВТ → Формирование архивных файлов: the signed messages are listed and packed into the day's
@@ -341,12 +364,14 @@ Public Class Jobs13_CbExchangeTests
     ' answers the new header's FILE_ID; the detail names the UK of the message).
     <Fact>
     Public Sub EsvtArchive_PacksTheMessages()
-        Dim nPs As String = Nothing, psID As Integer
+        Dim nPs As String = Nothing, psID As Integer, otherPs As String = Nothing, otherID As Integer
         ClientWithUk(nPs, psID)
+        ClientWithUk(otherPs, otherID)
         Dim messages = NewFolder(), archives = NewFolder(), protocols = NewFolder()
         ReadBCCASSET()
-        Dim message = Path.Combine(messages, VK.MakeXMlFileName_138(nPs))
+        Dim message = Path.Combine(messages, VK.MakeXMlFileName_138(nPs)), other = Path.Combine(messages, VK.MakeXMlFileName_138(otherPs))
         File.WriteAllText(message, "<TRANSPORT/>")
+        File.WriteAllText(other, "<TRANSPORT/>")
         Dim before = Rows(db.ConnectionString(), "U4512_ESVT_SELECT").Rows.Count
         Dim listed As New List(Of String)
         Dim main = MainWindow()
@@ -374,17 +399,21 @@ Public Class Jobs13_CbExchangeTests
             Common.gPathToESC4512U_ARJ = kept(1)
             Common.gPathProtokol = kept(2)
         End Try
-        Assert.Equal({Path.GetFileName(message)}, listed)
+        Assert.Equal({Path.GetFileName(message), Path.GetFileName(other)}.OrderBy(Function(x) x), listed.OrderBy(Function(x) x))
         Assert.Contains(Path.GetFileName(message), ArjListing(Directory.GetFiles(archives).Single()))
         Dim journal = Rows(db.ConnectionString(), "U4512_ESVT_SELECT").Rows
         Assert.Equal(before + 1, journal.Count)
         Dim header = journal(journal.Count - 1)
         Assert.Equal(Path.GetFileName(Directory.GetFiles(archives).Single()), CStr(header("ARJFILENAME")))
-        Dim details = Rows(db.ConnectionString(), "U4512_ESVT_DETAILS_SELECT_BY_FILE_ID", "@FILE_ID", header("FILE_ID")).Rows
-        Assert.Equal(psID, CInt(details.Cast(Of DataRow).Single()("PS_ID")))
+        Dim details = Rows(db.ConnectionString(), "U4512_ESVT_DETAILS_SELECT_BY_FILE_ID", "@FILE_ID", header("FILE_ID")).Rows.Cast(Of DataRow).ToList()
+        Assert.Equal({psID, otherID}.OrderBy(Function(x) x), details.Select(Function(r) CInt(r("PS_ID"))).OrderBy(Function(x) x))
         ' 13.3 Журнал регистрации архивных файлов → «Детализация»: the archive's message is shown in the fields; the journal
-        ' of FTS receipts lists it, for the archive's number, with its archive.
+        ' of FTS receipts lists it, for the archive's number, with its archive. The other UK's message, shown next and saved
+        ' refused, keeps no receipt (not the one just stored with the first).
         Dim detailed As New List(Of String), received As New List(Of String)
+        Dim at = details.FindIndex(Function(r) CStr(r("N_PC")) = nPs) + 1
+        Dim receipt = Path.Combine(NewFolder(), "ES26120001_receipt.xml")
+        File.WriteAllText(receipt, "<KVIT/>")
         main = MainWindow()
         Try
             Using answers = New ModalAnswers().
@@ -397,11 +426,16 @@ Public Class Jobs13_CbExchangeTests
                 Answer(Of Frm4512U_ESVT_JOURNAL_DETAILS)(
                     Sub(f)
                         ' «Статус ЭСВТ» names the message's status, also once «Сохранить» stores the receipt of acceptance chosen.
-                        Dim shown = Sub() detailed.AddRange(Field(Of DataSet)(f, "DS").Tables(0).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("N_PC")) & "|" & f.LbCount.Text & "|" & r("STATUS_CHECK_DESCR").ToString()))
+                        Dim shown = Sub() detailed.AddRange(Field(Of DataSet)(f, "DS").Tables(0).Rows.Cast(Of DataRow).Where(Function(r) CStr(r("N_PC")) = nPs).Select(Function(r) CStr(r("N_PC")) & "|" & f.LbCount.Text & "|" & r("STATUS_CHECK_DESCR").ToString()))
+                        f.GridDoc.CurrentRowIndex = at - 1
                         shown()
+                        f.tbReplyFile.Text = receipt
                         f.cmbStatus_Check.SelectedIndex = 2
                         f.btnSave.PerformClick()
                         shown()
+                        f.GridDoc.CurrentRowIndex = details.FindIndex(Function(r) CStr(r("N_PC")) = otherPs)
+                        f.cmbStatus_Check.SelectedIndex = 1
+                        f.btnSave.PerformClick()
                     End Sub).
                 Answer(Of Frm4512U_ESVT_JOURNAL_KVIT_RECEIVE)(
                     Sub(f)
@@ -417,9 +451,12 @@ Public Class Jobs13_CbExchangeTests
         Finally
             CloseMainWindow()
         End Try
-        Assert.Equal({nPs & "|1 / 1|Отправлено (ожидает квитанции о принятии/непринятии)", nPs & "|1 / 1|Получена квитанция о принятии"}, detailed)
+        Assert.Equal({nPs & "|" & at & " / 2|Отправлено (ожидает квитанции о принятии/непринятии)", nPs & "|" & at & " / 2|Получена квитанция о принятии"}, detailed)
         Assert.Contains(nPs & "|" & CStr(header("ARJFILENAME")) & "|" & CStr(header("NUM_F")), received)
         Assert.All(received, Function(r) r.EndsWith("|" & CStr(header("NUM_F"))))
+        Dim saved = Rows(db.ConnectionString(), "U4512_ESVT_DETAILS_SELECT_BY_FILE_ID", "@FILE_ID", header("FILE_ID")).Rows.Cast(Of DataRow).ToList()
+        Assert.Equal({Path.GetFileName(receipt) & "|0|True", "|1|False"},
+                     {nPs, otherPs}.Select(Function(n) saved.Single(Function(r) CStr(r("N_PC")) = n)).Select(Function(r) r("REPLY_FILENAME").ToString() & "|" & r("STATUS_CHECK").ToString() & "|" & (Not IsDBNull(r("REPLY"))).ToString()))
     End Sub
 
     ' 13.21 4498-У → Выявление нарушений: detection for the chosen period is run and its violations listed, those of
