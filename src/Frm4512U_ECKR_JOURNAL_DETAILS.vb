@@ -563,8 +563,8 @@ Public Class Frm4512U_ECKR_JOURNAL_DETAILS
                 ' UBound gives the last index, so a 100-byte array gives 99.
                 lInteger = UBound(bb) ' ' ' номер последнего элемента массива 
                 lPtek = SpecialDirectory.CreateTempFile(GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "REPLY_FILENAME")).ToString)
-                ' An empty path from CreateTempFile skips the write and leaves both file paths
-                ' unchanged.
+                ' An empty path from CreateTempFile skips the write and leaves the upload path
+                ' empty.
                 If lPtek.Length <> 0 Then
 
                     Dim ff As New FileStream(lPtek, FileMode.OpenOrCreate, FileAccess.Write)

@@ -506,8 +506,8 @@ Public Class Frm4512U_ECVT_JOURNAL_DETAILS
                 ' together or the file gains or loses a byte.
                 lngLength = UBound(myImage)
                 strFULLNAME_FILE_FROM_DB = SpecialDirectory.CreateTempFile(GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "REPLY_FILENAME")).ToString)
-                ' An empty path means no temp file was made, so nothing is written and the stored
-                ' paths keep their old values.
+                ' An empty path means no temp file was made, so nothing is written and the upload
+                ' path stays empty.
                 If strFULLNAME_FILE_FROM_DB.Length <> 0 Then
                     ' Создаем FileStream
                     Dim myfile As New System.IO.FileStream(strFULLNAME_FILE_FROM_DB, System.IO.FileMode.OpenOrCreate, System.IO.FileAccess.Write)
@@ -516,8 +516,8 @@ Public Class Frm4512U_ECVT_JOURNAL_DETAILS
                     Catch ex As System.IO.IOException
                         Common.MsgError("Ошибка при записи файла на диск. " & ControlChars.NewLine & ex.Message & ControlChars.NewLine & _
                             ex.Source.ToString, "Сообщение об ошибке")
-                        ' On a write error the temp paths are not updated and keep whatever they
-                        ' held before.
+                        ' On a write error the temp path keeps whatever it held before and the
+                        ' upload path stays empty.
                         Exit Sub
                     Finally
                         myfile.Close()

@@ -453,7 +453,7 @@ Public Class Frm4512U_ESKR_JOURNAL_DETAILS
 
                 curStrFileExstract = BCCAS.SpecialDirectory.CreateTempFile((GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "REPLY_FILENAME")).ToString))
 
-                ' An empty path skips the write and leaves both stored paths unchanged.
+                ' An empty path skips the write and leaves the upload path empty.
                 If curStrFileExstract.Length <> 0 Then
                     Dim fs As New System.IO.FileStream(curStrFileExstract, IO.FileMode.OpenOrCreate, IO.FileAccess.Write)
                     Try
@@ -464,8 +464,8 @@ Public Class Frm4512U_ESKR_JOURNAL_DETAILS
                     Catch ex As System.IO.IOException
                         Common.MsgError("Ошибка при записи файла на диск. " & vbNewLine & ex.Message & vbNewLine _
                                         & ex.Source.ToString, "Сообщение об ошибке")
-                        ' The Finally still closes the stream before returning, and the stored
-                        ' paths keep their previous values.
+                        ' The Finally still closes the stream before returning, and the upload
+                        ' path stays empty.
                         Exit Sub
                     Finally
                         fs.Close()
