@@ -747,6 +747,8 @@ Public Class SqlStore
                 Save()
                 ' RC 5: no link made within the range passed (FrmCancelRaspredAll: «распределений не выявлено»).
                 If removed = 0 AndAlso {"DATE_BEGIN", "DATE_END"}.Any(Function(b) passed.ContainsKey(b) AndAlso Not IsDBNull(passed(b))) Then Return StatusAnswer(5)
+            Case "RASPRED_EXPORT_TOV", "RASPRED_EXPORT_USL", "RASPRED_IMPORT_TOV", "RASPRED_IMPORT_USL"
+                RaspredAll(name, passed)
             Case "OPLATA_OPLATA_RASPRED", "OPLATA_OPLATA_CANCEL_RASPRED", "OPLATA_SELECT_RASPRED_VOZV", "OPLATA_SELECT_NOTRASPRED_VOZV"
                 Return RaspredVozv(name, passed)
             Case "OPLATA_SELECT_RASPRED", "OPLATA_SELECT_NOTRASPRED", "SPR_CONFIRM_SELECT_RASPRED", "SPR_CONFIRM_SELECT_NOTRASPRED"
@@ -777,6 +779,35 @@ Public Class SqlStore
         End Select
         Return Nothing
     End Function
+
+    ''' <summary>RASPRED_EXPORT_TOV, RASPRED_EXPORT_USL, RASPRED_IMPORT_TOV, RASPRED_IMPORT_USL (the mass distribution): what
+    ''' is left of the client's PD (every client's, none given) of the procedure's kind (as DistributionKind answers a PD and
+    ''' a payment, its contract's kind by KindOf: 1, 2, 3, 4) goes onto what is left of the payments of that kind on the same contract (the document's own,
+    ''' else its UK's; @DOG_ID given, that one only) in the same currency (VALK), earliest first (PD by D_DOC, payments by
+    ''' D_REFER); closed documents (PR_CLOSE) are left as they are. Each link is added as OPLATA_SPR_CONFIRM_RASPRED adds it.</summary>
+    Private Sub RaspredAll(name As String, passed As Dictionary(Of String, Object))
+        Dim kind = Array.IndexOf({"RASPRED_EXPORT_TOV", "RASPRED_EXPORT_USL", "RASPRED_IMPORT_TOV", "RASPRED_IMPORT_USL"}, name) + 1
+        Dim asked = Function(c As String) passed.ContainsKey(c) AndAlso Not IsDBNull(passed(c))
+        Dim arg = Function(c As String, v As Object) New SqlArg With {.Name = c, .Value = v}
+        ' The open documents of the kind on a contract (the one passed), of the client passed, the earliest first.
+        Dim open = Function(tableName As String, definer As String, dated As String)
+                       Dim t As Table = Nothing
+                       If Not tables.TryGetValue(tableName, t) Then t = New Table()
+                       Return t.Rows.Where(Function(r) TypeOf Cell(r, "PR_CLOSE") Is DBNull AndAlso Not TypeOf Value(r, "DOG_ID") Is DBNull AndAlso
+                                               (Not asked("RESIDENT_ID") OrElse Normal(Cell(r, "RESIDENT_ID")) = Normal(passed("RESIDENT_ID"))) AndAlso
+                                               (Not asked("DOG_ID") OrElse Normal(Value(r, "DOG_ID")) = Normal(passed("DOG_ID"))) AndAlso
+                                               DistributionKind(definer, {"KODOP", "KODD", "DIRECTION"}.Select(Function(c) arg(c, Value(r, c))).Append(arg("VID_KONTR", KindOf(r))).ToList()) = kind).
+                                    OrderBy(Function(r) If(TypeOf Value(r, dated) Is DBNull, Date.MaxValue, ToDate(Value(r, dated)))).ToList()
+                   End Function
+        Dim payments = open("OPLATA", "DEF_RASPRED_OPLATA", "D_REFER")
+        For Each pd In open("SPR_CONFIRM", "DEF_RASPRED_PD", "D_DOC")
+            For Each p In payments.Where(Function(x) Normal(Value(x, "DOG_ID")) = Normal(Value(pd, "DOG_ID")) AndAlso Normal(Value(x, "VALK")) = Normal(Value(pd, "VALK")))
+                Dim sum = Math.Min(Remainder(pd), Remainder(p))
+                If sum <= 0 Then Continue For
+                Raspred("OPLATA_SPR_CONFIRM_RASPRED", New List(Of SqlArg) From {arg("RESIDENT_ID", Cell(pd, "RESIDENT_ID")), arg("OPL_ID", Cell(p, "OPL_ID")), arg("PD_ID", Cell(pd, "PD_ID")), arg("SUMK", sum)})
+            Next
+        Next
+    End Sub
 
     ''' <summary>The distribution of a refund over payments, kept as links (table RASPRED_VOZV: RESIDENT_ID, OPL_ID the
     ''' refund, OPL_ID2 the payment, SUMK). OPLATA_OPLATA_RASPRED adds a link, OPLATA_OPLATA_CANCEL_RASPRED takes its sum

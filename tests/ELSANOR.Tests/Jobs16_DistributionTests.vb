@@ -253,11 +253,24 @@ Public Class Jobs16_DistributionTests
 
     ' 16.25 Mass distribution of PD over payments for one client: each kind checked (export of goods, import of
     ' services, the others cleared) is distributed by its own procedure, in the form's order, and reported finished;
-    ' the kinds left unchecked are not run. (Which PD go onto which payments is the database's rule, not the program's.)
+    ' the kinds left unchecked are not run. The client's export contract holds a PD of 300 (1 February) and one of 400
+    ' (25 January), payments of 500 (20 January) and 100 (15 January) in USD: earliest first, the 400 takes the 100 and
+    ' 300 of the 500, the 300 the 200 left. A closed PD, a PD in EUR and a PD of another contract, all earlier, are left.
     <Fact>
     Public Sub MassDistribution_RunsEachCheckedKindForTheClient()
         Dim name As String = Nothing
-        Call New Jobs16_MoreTests(db).NewContractWithPdAndPayment("Массовое", name)
+        Dim ids = New Jobs16_MoreTests(db).NewContractWithPdAndPayment("Массовое", name)
+        Dim pd = Function(contract As Integer, d As Date, valk As String, sum As Decimal) Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@PD_ID", "@RESIDENT_ID", ids(0),
+                     "@DOG_ID", contract, "@DOG_NPP", 1, "@N_GTD", "10000000/" & d.ToString("ddMMyy") & "/0000001", "@KODD", "01_3", "@D_DOC", d, "@VALK", valk, "@SUMK", sum)
+        Dim early = pd(ids(3), New Date(2026, 1, 25), "840", 400D)
+        Dim earlyPaid = Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", ids(0), "@DOG_ID", ids(3), "@DOG_NPP", 1,
+                               "@DIRECTION", "1", "@KODOP", "10100", "@D_REFER", New Date(2026, 1, 15), "@VALK", "840", "@SUMK", 100D)
+        Dim closed = pd(ids(3), New Date(2026, 1, 21), "840", 100D)
+        Rows(db.ConnectionString(), "SPR_CONFIRM_CLOSE_OPEN", "@RESIDENT_ID", ids(0), "@PD_ID", closed, "@UID", BCCAS.Current.User.UID, "@PR_CLOSE", "*")
+        Dim euro = pd(ids(3), New Date(2026, 1, 22), "978", 200D)
+        Dim dog = Insert(db.ConnectionString(), "DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", ids(0), "@DOG_NPP", 1, "@VID_KONTR", "1",
+                         "@N_KONTR", "И-" & ids(0) & "-2", "@D_KONTR", New Date(2026, 1, 11))
+        Dim other = pd(dog, New Date(2026, 1, 23), "840", 150D)
         Dim main = MainWindow()
         Try
             Using answers = New ModalAnswers()
@@ -274,6 +287,36 @@ Public Class Jobs16_DistributionTests
                 Assert.Equal({"Массовое распределение ПД на Платежи: Распределение ПД на Платежи (Экспорт товаров) завершено. OK",
                               "Массовое распределение ПД на Платежи: Распределение ПД на Платежи (Импорт услуг) завершено. OK"}, answers.Texts)
             End Using
+            ' What is left of each PD, and the payments the 400 went to with what is left of them, as «Распределение ПД» shows them.
+            Dim left As New Dictionary(Of Integer, Decimal), onEarly As New Dictionary(Of Integer, Decimal), paymentsLeft As New List(Of Decimal)
+            Using answers = New ModalAnswers()
+                answers.Answer(Of FrmRaspSpr_Confirm)(
+                    Sub(f)
+                        f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(name)
+                        For Each r In f.gridPD.Rows.Cast(Of DataGridViewRow)
+                            left(CInt(r.Cells("PD_ID").Value)) = CDec(r.Cells("SUMK_OSTATOK").Value)
+                        Next
+                        f.gridPD.CurrentCell = f.gridPD.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PD_ID").Value) = early).Cells("PD_ID")
+                        Run(f, "btnRasp_Click")
+                    End Sub)
+                answers.Answer(Of FrmRaspSPR_CONFIRMOplata)(
+                    Sub(f)
+                        For Each r In f.gridHand.Rows.Cast(Of DataGridViewRow)
+                            onEarly(CInt(r.Cells("H_OPL_ID").Value)) = CDec(r.Cells("H_SUM_RASPR_THIS_PD").Value)
+                            paymentsLeft.Add(CDec(r.Cells("H_SUM_OST").Value))
+                        Next
+                    End Sub)
+                Run(main, "mnuRaspredPD_Click")
+            End Using
+            Assert.Equal(0D, left(early))
+            Assert.Equal(100D, left(ids(1)))
+            Assert.Equal(100D, left(closed))
+            Assert.Equal(200D, left(euro))
+            Assert.Equal(150D, left(other))
+            Assert.Equal(2, onEarly.Count)
+            Assert.Equal(100D, onEarly(earlyPaid))
+            Assert.Equal(300D, onEarly(ids(2)))
+            Assert.Equal({0D, 0D}, paymentsLeft)
         Finally
             CloseMainWindow()
         End Try
