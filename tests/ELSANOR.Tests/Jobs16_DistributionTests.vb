@@ -255,22 +255,24 @@ Public Class Jobs16_DistributionTests
     ' services, the others cleared) is distributed by its own procedure, in the form's order, and reported finished;
     ' the kinds left unchecked are not run. The client's export contract holds a PD of 300 (1 February) and one of 400
     ' (25 January), payments of 500 (20 January) and 100 (15 January) in USD: earliest first, the 400 takes the 100 and
-    ' 300 of the 500, the 300 the 200 left. A closed PD, a PD in EUR and a PD of another contract, all earlier, are left.
+    ' 300 of the 500, the 300 the 200 left. A closed PD, a PD in EUR, a PD of another contract and a PD of services (export
+    ' of services not checked), all earlier, are left.
     <Fact>
     Public Sub MassDistribution_RunsEachCheckedKindForTheClient()
         Dim name As String = Nothing
         Dim ids = New Jobs16_MoreTests(db).NewContractWithPdAndPayment("Массовое", name)
-        Dim pd = Function(contract As Integer, d As Date, valk As String, sum As Decimal) Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@PD_ID", "@RESIDENT_ID", ids(0),
-                     "@DOG_ID", contract, "@DOG_NPP", 1, "@N_GTD", "10000000/" & d.ToString("ddMMyy") & "/0000001", "@KODD", "01_3", "@D_DOC", d, "@VALK", valk, "@SUMK", sum)
-        Dim early = pd(ids(3), New Date(2026, 1, 25), "840", 400D)
+        Dim pd = Function(contract As Integer, d As Date, valk As String, sum As Decimal, kodd As String) Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@PD_ID", "@RESIDENT_ID", ids(0),
+                     "@DOG_ID", contract, "@DOG_NPP", 1, "@N_GTD", "10000000/" & d.ToString("ddMMyy") & "/0000001", "@KODD", kodd, "@D_DOC", d, "@VALK", valk, "@SUMK", sum)
+        Dim early = pd(ids(3), New Date(2026, 1, 25), "840", 400D, "01_3")
         Dim earlyPaid = Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", ids(0), "@DOG_ID", ids(3), "@DOG_NPP", 1,
                                "@DIRECTION", "1", "@KODOP", "10100", "@D_REFER", New Date(2026, 1, 15), "@VALK", "840", "@SUMK", 100D)
-        Dim closed = pd(ids(3), New Date(2026, 1, 21), "840", 100D)
+        Dim closed = pd(ids(3), New Date(2026, 1, 21), "840", 100D, "01_3")
         Rows(db.ConnectionString(), "SPR_CONFIRM_CLOSE_OPEN", "@RESIDENT_ID", ids(0), "@PD_ID", closed, "@UID", BCCAS.Current.User.UID, "@PR_CLOSE", "*")
-        Dim euro = pd(ids(3), New Date(2026, 1, 22), "978", 200D)
+        Dim euro = pd(ids(3), New Date(2026, 1, 22), "978", 200D, "01_3")
+        Dim services = pd(ids(3), New Date(2026, 1, 24), "840", 50D, "03_3")
         Dim dog = Insert(db.ConnectionString(), "DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", ids(0), "@DOG_NPP", 1, "@VID_KONTR", "1",
                          "@N_KONTR", "И-" & ids(0) & "-2", "@D_KONTR", New Date(2026, 1, 11))
-        Dim other = pd(dog, New Date(2026, 1, 23), "840", 150D)
+        Dim other = pd(dog, New Date(2026, 1, 23), "840", 150D, "01_3")
         Dim main = MainWindow()
         Try
             Using answers = New ModalAnswers()
@@ -313,6 +315,7 @@ Public Class Jobs16_DistributionTests
             Assert.Equal(100D, left(closed))
             Assert.Equal(200D, left(euro))
             Assert.Equal(150D, left(other))
+            Assert.Equal(50D, left(services))
             Assert.Equal(2, onEarly.Count)
             Assert.Equal(100D, onEarly(earlyPaid))
             Assert.Equal(300D, onEarly(ids(2)))
