@@ -782,9 +782,10 @@ Public Class SqlStore
 
     ''' <summary>RASPRED_EXPORT_TOV, RASPRED_EXPORT_USL, RASPRED_IMPORT_TOV, RASPRED_IMPORT_USL (the mass distribution): what
     ''' is left of the client's PD (every client's, none given) of the procedure's kind (as DistributionKind answers a PD and
-    ''' a payment, its contract's kind by KindOf: 1, 2, 3, 4) goes onto what is left of the payments of that kind on the same contract (the document's own,
-    ''' else its UK's; @DOG_ID given, that one only) in the same currency (VALK), earliest first (PD by D_DOC, payments by
-    ''' D_REFER); closed documents (PR_CLOSE) are left as they are. Each link is added as OPLATA_SPR_CONFIRM_RASPRED adds it.</summary>
+    ''' a payment, its contract's kind by KindOf: 1, 2, 3, 4) goes onto what is left of the payments of that kind on the same
+    ''' contract (the document's own, else its UK's; @DOG_ID given, that one only) in the same currency (VALK), earliest first
+    ''' (PD by D_DOC, payments by D_REFER); closed documents (PR_CLOSE) are left as they are. Each link is added as
+    ''' OPLATA_SPR_CONFIRM_RASPRED adds it.</summary>
     Private Sub RaspredAll(name As String, passed As Dictionary(Of String, Object))
         Dim kind = Array.IndexOf({"RASPRED_EXPORT_TOV", "RASPRED_EXPORT_USL", "RASPRED_IMPORT_TOV", "RASPRED_IMPORT_USL"}, name) + 1
         Dim asked = Function(c As String) passed.ContainsKey(c) AndAlso Not IsDBNull(passed(c))
@@ -800,7 +801,8 @@ Public Class SqlStore
                                     OrderBy(Function(r) If(TypeOf Value(r, dated) Is DBNull, Date.MaxValue, ToDate(Value(r, dated)))).ToList()
                    End Function
         Dim payments = open("OPLATA", "DEF_RASPRED_OPLATA", "D_REFER")
-        For Each pd In open("SPR_CONFIRM", "DEF_RASPRED_PD", "D_DOC")
+        For Each document In open("SPR_CONFIRM", "DEF_RASPRED_PD", "D_DOC")
+            Dim pd = document
             For Each p In payments.Where(Function(x) Normal(Value(x, "DOG_ID")) = Normal(Value(pd, "DOG_ID")) AndAlso Normal(Value(x, "VALK")) = Normal(Value(pd, "VALK")))
                 Dim sum = Math.Min(Remainder(pd), Remainder(p))
                 If sum <= 0 Then Continue For
