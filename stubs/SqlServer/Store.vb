@@ -794,11 +794,10 @@ Public Class SqlStore
     End Function
 
     ''' <summary>RASPRED_EXPORT_TOV, RASPRED_EXPORT_USL, RASPRED_IMPORT_TOV, RASPRED_IMPORT_USL (the mass distribution): what
-    ''' is left of the client's PD (every client's, none given) of the procedure's kind (as DistributionKind answers a PD and
-    ''' a payment, its contract's kind by KindOf: 1, 2, 3, 4) goes onto what is left of the payments of that kind on the same
-    ''' contract (the document's own, else its UK's; @DOG_ID given, that one only) in the same currency (VALK), earliest first
-    ''' (PD by D_DOC, payments by D_REFER); closed documents (PR_CLOSE) are left as they are. Each link is added as
-    ''' OPLATA_SPR_CONFIRM_RASPRED adds it.</summary>
+    ''' is left of the client's PD (every client's, none given) of the procedure's kind (DocumentKind: 1, 2, 3, 4) goes onto
+    ''' what is left of the payments of that kind on the same contract (the document's own, else its UK's; @DOG_ID given,
+    ''' that one only) in the same currency (VALK), earliest first (PD by D_DOC, payments by D_REFER); closed documents
+    ''' (PR_CLOSE) are left as they are. Each link is added as OPLATA_SPR_CONFIRM_RASPRED adds it.</summary>
     Private Sub RaspredAll(name As String, passed As Dictionary(Of String, Object))
         Dim kind = Array.IndexOf({"RASPRED_EXPORT_TOV", "RASPRED_EXPORT_USL", "RASPRED_IMPORT_TOV", "RASPRED_IMPORT_USL"}, name) + 1
         Dim asked = Function(c As String) passed.ContainsKey(c) AndAlso Not IsDBNull(passed(c))
@@ -810,7 +809,7 @@ Public Class SqlStore
                        Return t.Rows.Where(Function(r) TypeOf Cell(r, "PR_CLOSE") Is DBNull AndAlso Not TypeOf Value(r, "DOG_ID") Is DBNull AndAlso
                                                (Not asked("RESIDENT_ID") OrElse Normal(Cell(r, "RESIDENT_ID")) = Normal(passed("RESIDENT_ID"))) AndAlso
                                                (Not asked("DOG_ID") OrElse Normal(Value(r, "DOG_ID")) = Normal(passed("DOG_ID"))) AndAlso
-                                               DistributionKind(definer, {"KODOP", "KODD", "DIRECTION"}.Select(Function(c) arg(c, Value(r, c))).Append(arg("VID_KONTR", KindOf(r))).ToList()) = kind).
+                                               DocumentKind(definer, r) = kind).
                                     OrderBy(Function(r) If(TypeOf Value(r, dated) Is DBNull, Date.MaxValue, ToDate(Value(r, dated)))).ToList()
                    End Function
         Dim payments = open("OPLATA", "DEF_RASPRED_OPLATA", "D_REFER")
@@ -1764,13 +1763,11 @@ Public Class SqlStore
         If Not tables.TryGetValue("RASPRED", links) Then links = New Table()
         ' The kind asked: export of goods 1, of works and services 2, import of goods 3, of works and services 4.
         Dim kind = If(name.Contains("_USL_"), 2, 1) + If(name.Contains("_IMPORT_"), 2, 0)
-        Dim kindOf = Function(r As Dictionary(Of String, Object)) DistributionKind(If(onPayments, "DEF_RASPRED_OPLATA", "DEF_RASPRED_PD"),
-            {"KODOP", "KODD", "DIRECTION", "VID_KONTR"}.Select(Function(c) New SqlArg With {.Name = c, .Value = Value(r, c)}).ToList())
         Dim state = Normal(If(passed.ContainsKey("RASPRED"), passed("RASPRED"), 4))
         Dim wanted = Function(r As Dictionary(Of String, Object)) state = "4" OrElse state = If(Distributed(r) = 0, "3", If(Remainder(r) > 0, "2", "1"))
         Dim rs As New ResultSet()
         rs.Columns.AddRange(procs(name).Sets(0))
-        For Each r In docs.Rows.Where(Function(x) Matches(x, passed, docs) AndAlso kindOf(x) = kind AndAlso wanted(x))
+        For Each r In docs.Rows.Where(Function(x) Matches(x, passed, docs) AndAlso DocumentKind(If(onPayments, "DEF_RASPRED_OPLATA", "DEF_RASPRED_PD"), x) = kind AndAlso wanted(x))
             Dim linked = links.Rows.Where(Function(l) Normal(Cell(l, own)) = Normal(Cell(r, own))).ToList()
             ' A document with no link is listed once, without the other document.
             If linked.Count = 0 Then linked.Add(Nothing)
@@ -3520,6 +3517,13 @@ Public Class SqlStore
         Dim goods = kind = "01" OrElse kind = "02"
         If Not goods AndAlso kind <> "03" Then Return 0
         Return If(goods, 1, 2) + If(direction = "2", 2, 0)
+    End Function
+
+    ''' <summary>A stored payment's or PD's kind as DEF_RASPRED_OPLATA / DEF_RASPRED_PD (@definer) answer it from its columns,
+    ''' its contract's kind by KindOf (the mass distribution and its control report).</summary>
+    Private Function DocumentKind(definer As String, r As Dictionary(Of String, Object)) As Integer
+        Return DistributionKind(definer, {"KODOP", "KODD", "DIRECTION"}.Select(Function(c) New SqlArg With {.Name = c, .Value = Value(r, c)}).
+                                          Append(New SqlArg With {.Name = "VID_KONTR", .Value = KindOf(r)}).ToList())
     End Function
 
     Private Shared Function Arg(args As List(Of SqlArg), name As String, position As Integer, Optional otherName As String = Nothing) As Object
