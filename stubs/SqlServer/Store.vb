@@ -799,7 +799,7 @@ Public Class SqlStore
     ''' that one only) in the same currency (VALK), earliest first (PD by D_DOC, payments by D_REFER); closed documents
     ''' (PR_CLOSE) are left as they are. Each link is added as OPLATA_SPR_CONFIRM_RASPRED adds it.</summary>
     Private Sub RaspredAll(name As String, passed As Dictionary(Of String, Object))
-        Dim kind = Array.IndexOf({"RASPRED_EXPORT_TOV", "RASPRED_EXPORT_USL", "RASPRED_IMPORT_TOV", "RASPRED_IMPORT_USL"}, name) + 1
+        Dim kind = ProcedureKind(name)
         Dim asked = Function(c As String) passed.ContainsKey(c) AndAlso Not IsDBNull(passed(c))
         Dim arg = Function(c As String, v As Object) New SqlArg With {.Name = c, .Value = v}
         ' The open documents of the kind on a contract (the one passed), of the client passed, the earliest first.
@@ -1744,9 +1744,9 @@ Public Class SqlStore
     End Function
 
     ''' <summary>CRP_RASPRED_<kind>__OPLATA_PD / __PD_OPLATA (16.27), the distribution control: the payments / PD of the
-    ''' client and contract (@RESIDENT_ID, @DOG_ID; 0 all) distributed as the kind (IMPORT/EXPORT, TOV/USL as DistributionKind
-    ''' answers it), each with its sums as the distribution lists answer them (SUMK_RASP_PD / SUMK_RASP, SUMK_OSTATOK), once per
-    ''' link (table RASPRED) with the other document's number and date (a PD's N_GTD, D_DOC; a payment's NPP, D_REFER) and the
+    ''' client and contract (@RESIDENT_ID, @DOG_ID; 0 all) of the procedure's kind (ProcedureKind, DocumentKind), each with
+    ''' its sums as the distribution lists answer them (SUMK_RASP_PD / SUMK_RASP, SUMK_OSTATOK), once per link (table
+    ''' RASPRED) with the other document's number and date (a PD's N_GTD, D_DOC; a payment's NPP, D_REFER) and the
     ''' link's sum (SUM_RASPR_THIS_*), once with none when it has no link; @RASPRED 1 those distributed with nothing left, 2
     ''' distributed with something left, 3 not distributed, 4 all.</summary>
     Private Function DistributionControl(name As String, args As List(Of SqlArg)) As CallResult
@@ -1761,8 +1761,7 @@ Public Class SqlStore
         If Not tables.TryGetValue(If(onPayments, "OPLATA", "SPR_CONFIRM"), docs) Then docs = New Table()
         If Not tables.TryGetValue(If(onPayments, "SPR_CONFIRM", "OPLATA"), others) Then others = New Table()
         If Not tables.TryGetValue("RASPRED", links) Then links = New Table()
-        ' The kind asked: export of goods 1, of works and services 2, import of goods 3, of works and services 4.
-        Dim kind = If(name.Contains("_USL_"), 2, 1) + If(name.Contains("_IMPORT_"), 2, 0)
+        Dim kind = ProcedureKind(name)
         Dim state = Normal(If(passed.ContainsKey("RASPRED"), passed("RASPRED"), 4))
         Dim wanted = Function(r As Dictionary(Of String, Object)) state = "4" OrElse state = If(Distributed(r) = 0, "3", If(Remainder(r) > 0, "2", "1"))
         Dim rs As New ResultSet()
@@ -3524,6 +3523,12 @@ Public Class SqlStore
     Private Function DocumentKind(definer As String, r As Dictionary(Of String, Object)) As Integer
         Return DistributionKind(definer, {"KODOP", "KODD", "DIRECTION"}.Select(Function(c) New SqlArg With {.Name = c, .Value = Value(r, c)}).
                                           Append(New SqlArg With {.Name = "VID_KONTR", .Value = KindOf(r)}).ToList())
+    End Function
+
+    ''' <summary>The kind a distribution procedure handles (RASPRED_<kind>, CRP_RASPRED_<kind>__...), numbered as
+    ''' DistributionKind numbers it: export of goods 1, of works and services 2, import of goods 3, of works and services 4.</summary>
+    Private Shared Function ProcedureKind(name As String) As Integer
+        Return 1 + Array.FindIndex({"_EXPORT_TOV", "_EXPORT_USL", "_IMPORT_TOV", "_IMPORT_USL"}, Function(k) name.Contains(k))
     End Function
 
     Private Shared Function Arg(args As List(Of SqlArg), name As String, position As Integer, Optional otherName As String = Nothing) As Object
