@@ -39,14 +39,14 @@ Partial Public Class FrmSELNEZO_IMPORT
     End Sub
 
     ''' <summary>
-    ''' Приём справок о подтверждающих документах из таблицы U_SPR_CONFIRM_ALL.
+    ''' Приём справок о подтверждающих документах, выбранных в таблице U_SPR_CONFIRM_ALL: каждая строка справки из U_SPR_CONFIRM.
     ''' </summary>
     Private Sub Load_SPR_CONFIRM()
         Load_Spr("U_SPR_CONFIRM_ALL", "SPR_CONFIRM_LOAD_SELNEZO", "Приём справок о подтверждающих документах:", "Справка о ПД")
     End Sub
 
     ''' <summary>
-    ''' Приём справок о валютных операциях из таблицы U_SPR_VAL_OPR_ALL.
+    ''' Приём справок о валютных операциях, выбранных в таблице U_SPR_VAL_OPR_ALL: каждая строка справки из U_SPR_VAL_OPR.
     ''' </summary>
     Private Sub Load_SPR_VAL_OPR()
         Load_Spr("U_SPR_VAL_OPR_ALL", "SPR_VAL_OPR_LOAD_SELNEZO", "Приём справок о валютных операциях:", "Справка о ВО")
@@ -67,7 +67,14 @@ Partial Public Class FrmSELNEZO_IMPORT
         For i = 0 To DSXml.Tables(sTable).Rows.Count - 1
             If DSXml.Tables(sTable).Rows(i).Item("SELECT_FLAG") = True Or Flag_Check_List = False Then
                 intALL += 1
-                intRC = Load_Row(sProc, DSXml.Tables(sTable).Rows(i), tbD_PRED_BANK_SPR.Text, tbD_ACCEPT.Text, intID, strErrMsg)
+                intRC = 0
+                ' Строки справки (её SPR_ID, у справки о ПД и PS_ID) - каждая своим документом, с номером УК (PS__N_PS) строки.
+                For Each row As DataRow In DSXml.Tables(sTable.Replace("_ALL", "")).Rows
+                    If intRC = 0 And row("SPR_ID").ToString = DSXml.Tables(sTable).Rows(i).Item("SPR_ID").ToString And
+                       (sTable <> "U_SPR_CONFIRM_ALL" OrElse row("PS_ID").ToString = DSXml.Tables(sTable).Rows(i).Item("PS_ID").ToString) Then
+                        intRC = Load_Row(sProc, row, tbD_PRED_BANK_SPR.Text, tbD_ACCEPT.Text, intID, strErrMsg)
+                    End If
+                Next
                 If intRC = 0 Then
                     intOK += 1
                     WriteRow(sDoc & " ID " & DSXml.Tables(sTable).Rows(i).Item("SPR_ID").ToString & " - принята")

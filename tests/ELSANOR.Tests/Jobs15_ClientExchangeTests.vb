@@ -92,8 +92,8 @@ Public Class Jobs15_ClientExchangeTests
     ' register number and the client's INN as its namespace) is read, its client found by the INN and its documents
     ' counted for loading; loaded, each UK in it is the client's UK of its number, whatever id the client programme gave
     ' it (PS_LOAD_SELNEZO), and each UK's change (U_PS_MOD, PS_MOD_LOAD_SELNEZO) is kept among that UK's changes, as its
-    ' card lists them; each PD certificate and currency operation (SPR_CONFIRM_LOAD_SELNEZO, SPR_VAL_OPR_LOAD_SELNEZO) is
-    ' kept as the client's under the UK it names. A UK number the client does not hold is not taken.
+    ' card lists them; each row of a PD or currency operations certificate (SPR_CONFIRM_LOAD_SELNEZO, SPR_VAL_OPR_LOAD_SELNEZO)
+    ' is kept as the client's own PD or operation under the UK it names. A UK number the client does not hold is not taken.
     <Fact>
     Public Sub ReceiveFromClient_ReadsTheClientsFile()
         Dim inn = "77" & New Random().Next(10000000, 99999999)
@@ -118,17 +118,22 @@ Public Class Jobs15_ClientExchangeTests
         Next
         changes.Rows.Add(nContract, "1", "2024-03-15", "ДС-1", "1")
         changes.Rows.Add(nCredit, "1", "2024-03-18", "ДС-7", "1")
-        Dim pd = sent.Tables.Add("U_SPR_CONFIRM_ALL")
-        For Each c In {"SELECT_FLAG", "SPR_ID", "N_GTD", "PS__N_PS"}
-            pd.Columns.Add(c, If(c = "SELECT_FLAG", GetType(Boolean), GetType(String)))
+        ' The certificates as the window lists them (*_ALL: one row a certificate) and their rows (U_SPR_CONFIRM, U_SPR_VAL_OPR,
+        ' as DSetSELNEZO declares them): PD certificate 11 of two rows, 12 under the UK not held, operations certificate 21.
+        For Each c In {"U_SPR_CONFIRM_ALL:SELECT_FLAG,PS_ID,SPR_ID,PS__N_PS,NPP_COUNT", "U_SPR_CONFIRM:SELECT_FLAG,PS_ID,SPR_ID,NPP,N_GTD,PS__N_PS",
+                       "U_SPR_VAL_OPR_ALL:SELECT_FLAG,SPR_ID,NPP_COUNT", "U_SPR_VAL_OPR:SELECT_FLAG,SPR_ID,NPP,N_UVED,KODOP,SUMP,PS__N_PS"}
+            Dim table = sent.Tables.Add(c.Split(":"c)(0))
+            For Each col In c.Split(":"c)(1).Split(","c)
+                table.Columns.Add(col, If(col = "SELECT_FLAG", GetType(Boolean), If(col = "SUMP", GetType(Decimal), GetType(String))))
+            Next
         Next
-        pd.Rows.Add(False, "11", "10702010/010124/0000001", nContract)
-        pd.Rows.Add(False, "12", "10702010/010124/0000002", "26129999/1481/0000/2/1")
-        Dim vo = sent.Tables.Add("U_SPR_VAL_OPR_ALL")
-        For Each c In {"SELECT_FLAG", "SPR_ID", "N_UVED", "KODOP", "PS__N_PS"}
-            vo.Columns.Add(c, If(c = "SELECT_FLAG", GetType(Boolean), GetType(String)))
-        Next
-        vo.Rows.Add(False, "21", "5", "10100", nContract)
+        sent.Tables("U_SPR_CONFIRM_ALL").Rows.Add(False, "201", "11", nContract, "2")
+        sent.Tables("U_SPR_CONFIRM_ALL").Rows.Add(False, "203", "12", "26129999/1481/0000/2/1", "1")
+        sent.Tables("U_SPR_CONFIRM").Rows.Add(False, "201", "11", "1", "10702010/010124/0000001", nContract)
+        sent.Tables("U_SPR_CONFIRM").Rows.Add(False, "201", "11", "2", "10702010/010124/0000003", nContract)
+        sent.Tables("U_SPR_CONFIRM").Rows.Add(False, "203", "12", "1", "10702010/010124/0000002", "26129999/1481/0000/2/1")
+        sent.Tables("U_SPR_VAL_OPR_ALL").Rows.Add(False, "21", "1")
+        sent.Tables("U_SPR_VAL_OPR").Rows.Add(False, "21", "1", "5", "10100", 150.5D, nCredit)
         sent.WriteXml(xml)
         sent.WriteXmlSchema(xml & ".s")
         Dim counts As String = Nothing, name As String = Nothing, canLoad As Boolean, protocol As String = Nothing, operations As String() = Nothing
@@ -161,7 +166,7 @@ Public Class Jobs15_ClientExchangeTests
             MDI.SelectDocument(MDI.MDIForm.Residents)
             Run(main, "mnuVO_Click")
             operations = CType(DirectCast(main.GetMDIForm(MDI.MDIForm.VO), FrmMDI_VO).Table, DataGridView).Rows.Cast(Of DataGridViewRow).
-                Select(Function(r) Convert.ToString(r.Cells("N_UVED").Value) & " " & Convert.ToString(r.Cells("N_PS").Value)).ToArray()
+                Select(Function(r) String.Join(" ", {"N_UVED", "KODOP", "SUMP", "N_PS"}.Select(Function(c) Convert.ToString(r.Cells(c).Value)))).ToArray()
         Finally
             CloseMainWindow()
             gPathProtokol = protocols
@@ -174,15 +179,15 @@ Public Class Jobs15_ClientExchangeTests
         ' The protocol: the UK and the PD of a UK number the client does not hold not taken.
         Assert.Contains("УК № 26129999/1481/0000/2/1 - не принят (код ", protocol)
         Assert.Contains("Справка о ПД ID 12 - не принята (код ", protocol)
-        ' The currency operation received, under its UK.
-        Assert.Equal({"5 " & nContract}, operations)
+        ' The currency operation received (its number, code and sum), under its UK.
+        Assert.Equal({"5 10100 150,5 " & nCredit}, operations)
         ' The UK cards' «Сведения о внесении изменений»: the change received, with its number, date and document.
         For Each seen In {(CType(New FrmUK_Contract(Action.Edit, client, contract), Form), "1 15.03.2024 ДС-1 1"), (New FrmUK_Credit(Action.Edit, client, credit), "1 18.03.2024 ДС-7 1")}
             Using card = seen.Item1
                 Assert.Equal({seen.Item2}, CType(Jobs06_UkMoreTests.Field(card, "gridPereof"), DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join(" ", {"N_PS_MOD", "D_PS_MOD", "N_DOC_PEREOF", "PRIZ_PEREOF"}.Select(Function(c) r.Cells(c).FormattedValue))).ToArray())
             End Using
         Next
-        ' The contract UK card's section III (its PD): the PD received under it.
+        ' The contract UK card's section III (its PD): each row of the certificate received under it, a PD of its own.
         Dim listed As String() = Nothing
         Using answers = New ModalAnswers().Answer(Of FrmUK_Contract)(
                 Sub(f)
@@ -192,7 +197,7 @@ Public Class Jobs15_ClientExchangeTests
                 End Sub), card = New FrmUK_Contract(Action.Edit, client, contract)
             card.ShowDialog()
         End Using
-        Assert.Equal({"10702010/010124/0000001"}, listed)
+        Assert.Equal({"10702010/010124/0000001", "10702010/010124/0000003"}, listed)
     End Sub
 
     ' 15.3 Обмен с ВК УВЭД → Что такое ВК УВЭД ?: the description beside the programme is handed to the system's
