@@ -919,17 +919,33 @@ Public Class SqlStore
         Return Decimal.Parse(TdsType.ToText(v), NumberStyles.Float, CultureInfo.InvariantCulture)
     End Function
 
-    ''' <summary>DOCUMENTS_CLOSE_OPEN: every document table flagged 1 (@DOGOVOR, @PS, @OPLATA, ...) gets PR_CLOSE
-    ''' ('*' passed, else NULL) on the rows of the given client, of all clients when none is given.</summary>
+    ''' <summary>DOCUMENTS_CLOSE_OPEN: each kind flagged 1 gets PR_CLOSE ('*' passed, else NULL) on its rows of the given client, of
+    ''' all clients when none is given: the documents (@DOGOVOR, @PS, @OPLATA, @SPR_CONFIRM, @SPR_VAL_OPR, @VIOLATIONS) whose own
+    ''' date lies in @D_BEG..@D_END, the requisites (@RESIDENTS, @UPOLNOMR, @SCHET, @IN_PART, @IN_PART_BANKS), the UK (@VBK_PS)
+    ''' and the payments and PD kept under a UK (@VBK_OPLATA, @VBK_PD: its own and its VBK's) whose UK's D_PS lies in
+    ''' @D_PS_BEG..@D_PS_END and D_CLOSE in @D_CLOSE_BEG..@D_CLOSE_END; each bound only when passed.</summary>
     Private Function CloseOpenDocuments(args As List(Of SqlArg)) As CallResult
         Dim passed As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
         For Each a In args
             passed(a.Name) = a.Value
         Next
-        For Each kind In {"DOGOVOR", "PS", "OPLATA", "SPR_CONFIRM", "SPR_VAL_OPR", "VIOLATIONS"}
+        ' A date within the bounds passed; a row without the date is within none.
+        Dim within = Function(v As Object, first As String, last As String) (Not passed.ContainsKey(first) OrElse If(DayOf(v) >= DayOf(passed(first)), False)) AndAlso
+                                                                            (Not passed.ContainsKey(last) OrElse If(DayOf(v) <= DayOf(passed(last)), False))
+        Dim uks As Table = Nothing
+        Dim inRange = New HashSet(Of String)(If(tables.TryGetValue("PS", uks), uks.Rows, New List(Of Dictionary(Of String, Object))).
+            Where(Function(u) within(Cell(u, "D_PS"), "D_PS_BEG", "D_PS_END") AndAlso within(Cell(u, "D_CLOSE"), "D_CLOSE_BEG", "D_CLOSE_END")).Select(Function(u) Normal(Cell(u, "PS_ID"))))
+        ' Each kind: its flag, its table and the row's own date (none for the requisites; a VBK kind's is its UK's).
+        For Each kind In {Tuple.Create("DOGOVOR", "DOGOVOR", "D_KONTR"), Tuple.Create("PS", "PS", "D_PS"), Tuple.Create("OPLATA", "OPLATA", "D_REFER"),
+                          Tuple.Create("SPR_CONFIRM", "SPR_CONFIRM", "D_DOC"), Tuple.Create("SPR_VAL_OPR", "SPR_VAL_OPR", "D_SPR"), Tuple.Create("VIOLATIONS", "VIOLATIONS", "DATE_VIOLATION"),
+                          Tuple.Create("RESIDENTS", "RESIDENTS", ""), Tuple.Create("UPOLNOMR", "UPOLNOMR", ""), Tuple.Create("SCHET", "SCHET", ""), Tuple.Create("IN_PART", "IN_PART", ""),
+                          Tuple.Create("IN_PART_BANKS", "IN_PART_BANKS", ""), Tuple.Create("VBK_PS", "PS", ""), Tuple.Create("VBK_OPLATA", "OPLATA", ""),
+                          Tuple.Create("VBK_OPLATA", "OPLATA_VBK", ""), Tuple.Create("VBK_PD", "SPR_CONFIRM", ""), Tuple.Create("VBK_PD", "SPR_CONFIRM_VBK", "")}
             Dim t As Table = Nothing
-            If Not passed.ContainsKey(kind) OrElse Normal(passed(kind)) <> "1" OrElse Not tables.TryGetValue(kind, t) Then Continue For
-            For Each r In t.Rows.Where(Function(x) Not passed.ContainsKey("RESIDENT_ID") OrElse Normal(Cell(x, "RESIDENT_ID")) = Normal(passed("RESIDENT_ID")))
+            If Not passed.ContainsKey(kind.Item1) OrElse Normal(passed(kind.Item1)) <> "1" OrElse Not tables.TryGetValue(kind.Item2, t) Then Continue For
+            For Each r In t.Rows.Where(Function(x) (Not passed.ContainsKey("RESIDENT_ID") OrElse Normal(Cell(x, "RESIDENT_ID")) = Normal(passed("RESIDENT_ID"))) AndAlso
+                                           (kind.Item3 = "" OrElse within(Cell(x, kind.Item3), "D_BEG", "D_END")) AndAlso
+                                           (Not kind.Item1.StartsWith("VBK_") OrElse inRange.Contains(Normal(Cell(x, "PS_ID")))))
                 r("PR_CLOSE") = If(passed.ContainsKey("PR_CLOSE"), passed("PR_CLOSE"), DBNull.Value)
             Next
             AddColumn(t, "PR_CLOSE")

@@ -124,14 +124,18 @@ Public Class Jobs16_ServiceTests
             CloseMainWindow()
         End Try
     End Sub
-    ' 16.4 Mass lock of documents: «закрыть» with «Платежи» ticked for one client closes that client's payments only.
+    ' 16.4 Mass lock of documents: «закрыть» with «Платежи» and «Подтверждающие документы» ticked for one client and a date
+    ' range closes that client's payments and PD of the range only; «Реквизиты» closes the client; «Информация ВБК» the UK
+    ' within its ranges of registration and deregistration.
     <Fact>
     Public Sub MassLockDocuments_ClosesTheClientsPayments()
         Dim name = "ООО «Закрытие " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
         Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name, "@NAMER_FOR_LIST", name, "@TYPE", "U")
         Dim other = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", name & "2", "@NAMER_FOR_LIST", name & "2", "@TYPE", "U")
-        Dim paid = Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@N_REFER", "1")
-        Dim kept = Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", other, "@N_REFER", "2")
+        Dim paid = Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@N_REFER", "1", "@D_REFER", #12/5/2026#)
+        Dim kept = Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", other, "@N_REFER", "2", "@D_REFER", #12/5/2026#)
+        Dim later = Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@PD_ID", "@RESIDENT_ID", client, "@SPR_ID", 1, "@NPP", 1, "@D_DOC", #1/5/2027#)
+        Dim uks = {#3/1/1999#, #9/1/1999#}.Select(Function(d) Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", other, "@D_PS", #1/15/1999#, "@D_CLOSE", d)).ToList()
         Dim main = MainWindow()
         Try
             Using answers = New ModalAnswers() With {.Yes = True}
@@ -143,13 +147,27 @@ Public Class Jobs16_ServiceTests
                             c.Checked = False
                         Next
                         f.cbOplata.Checked = True
+                        f.cbSpr_Confirm.Checked = True
+                        f.tbD_BEG.Text = "01.12.2026"
+                        f.tbD_END.Text = "31.12.2026"
                         Run(f, "btnRunDoc_Click")
+                        f.cmbResidentsRekvizit.SelectedIndex = f.cmbResidentsRekvizit.FindStringExact(name)
+                        f.cbResidents.Checked = True
+                        Run(f, "btnRunRekvizit_Click")
+                        f.chkVBK_PS.Checked = True
+                        f.tbD_PSBeg.Text = "01.01.1999"
+                        f.tbD_PSEnd.Text = "31.12.1999"
+                        f.tbD_CLOSEEnd.Text = "30.06.1999"
+                        Run(f, "btnRunVBK_Click")
                     End Sub)
                 Run(main, "mnuMassCloseOpenEdit_Click")
             End Using
-            Dim closed = Function(id As Integer) Rows(db.ConnectionString(), "OPLATA_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CInt(r("OPL_ID")) = id)("PR_CLOSE").ToString()
-            Assert.Equal("*", closed(paid))
-            Assert.Equal("", closed(kept))
+            Dim closed = Function(card As String, key As String, id As Integer) Rows(db.ConnectionString(), card, key, id).Rows(0)("PR_CLOSE").ToString()
+            Assert.Equal("*", closed("OPLATA_SEL_BY_ID", "@OPL_ID", paid))
+            Assert.Equal("", closed("OPLATA_SEL_BY_ID", "@OPL_ID", kept))
+            Assert.Equal("", closed("SPR_CONFIRM_SELECT_BY_ID", "@PD_ID", later)) ' a PD of another month
+            Assert.Equal({"*", ""}, {closed("RESIDENTS_SELECT_BY_ID", "@RESIDENT_ID", client), closed("RESIDENTS_SELECT_BY_ID", "@RESIDENT_ID", other)})
+            Assert.Equal({"*", ""}, uks.Select(Function(uk) closed("UK_SELECT", "@PS_ID", uk))) ' deregistered within the range, after it
         Finally
             CloseMainWindow()
         End Try
