@@ -167,7 +167,7 @@ Public Class Jobs16_ServiceTests
             Assert.Equal("", closed("OPLATA_SEL_BY_ID", "@OPL_ID", kept))
             Assert.Equal("", closed("SPR_CONFIRM_SELECT_BY_ID", "@PD_ID", later)) ' a PD of another month
             Assert.Equal({"*", ""}, {closed("RESIDENTS_SELECT_BY_ID", "@RESIDENT_ID", client), closed("RESIDENTS_SELECT_BY_ID", "@RESIDENT_ID", other)})
-            Assert.Equal({"*", ""}, uks.Select(Function(uk) closed("UK_SELECT", "@PS_ID", uk))) ' deregistered within the range, after it
+            Assert.Equal({"*", ""}, uks.Select(Function(uk) closed("UK_INFO_SELECT_BY_ID", "@PS_ID", uk))) ' deregistered within the range, after it
         Finally
             CloseMainWindow()
         End Try
