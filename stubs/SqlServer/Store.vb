@@ -3500,7 +3500,8 @@ Public Class SqlStore
     ''' 1 export of goods, 2 export of works and services, 3 import of goods, 4 import of works and services, 0 none. A
     ''' payment's is the group of its operation code @KODOP in the Bank of Russia's list (10 exported goods, 11 imported
     ''' goods, 20 exported works and services, 21 imported ones); a PD's is its kind @KODD (01, 02 goods, 03 works and
-    ''' services) with its @DIRECTION, else its contract's kind @VID_KONTR (1 export, 2 import).</summary>
+    ''' services) with its @DIRECTION as the PD card lists it (1 import, 2 export), else its contract's kind @VID_KONTR
+    ''' (1 export, 2 import).</summary>
     Private Shared Function DistributionKind(name As String, args As List(Of SqlArg)) As Integer
         Dim value = Function(n As String)
                         Dim a = args.FirstOrDefault(Function(x) x.Name.Equals(n, StringComparison.OrdinalIgnoreCase))
@@ -3511,7 +3512,7 @@ Public Class SqlStore
             Return Array.IndexOf({"10", "20", "11", "21"}, group) + 1
         End If
         Dim kind = Left(value("KODD"), 2)
-        Dim direction = If(value("DIRECTION") <> "", value("DIRECTION"), value("VID_KONTR"))
+        Dim direction = If(value("DIRECTION") <> "", CStr(3 - Val(value("DIRECTION"))), value("VID_KONTR")) ' as a contract's kind
         If direction <> "1" AndAlso direction <> "2" Then Return 0
         Dim goods = kind = "01" OrElse kind = "02"
         If Not goods AndAlso kind <> "03" Then Return 0

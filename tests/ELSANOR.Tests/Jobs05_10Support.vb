@@ -12,10 +12,10 @@ Public Class DocumentJobs
     ''' <summary>The texts of the message boxes the program showed, in order.</summary>
     Public ReadOnly Messages As New List(Of String)
 
-    ''' <summary>A new client (with an account) made current in a new main window.</summary>
-    Public Sub New(db As DatabaseFixture)
+    ''' <summary>A new client (or the one given, resident), with an account, made current in a new main window.</summary>
+    Public Sub New(db As DatabaseFixture, Optional resident As Integer = 0)
         Me.db = db
-        ResidentID = Insert("RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Документы»")
+        ResidentID = If(resident <> 0, resident, Insert("RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", "ООО «Документы»"))
         Insert("SCHET_INSERT", "@SCHET_ID", "@RESIDENT_ID", ResidentID, "@N_SCHET", "40702840000000000001")
         FFrmMain = New FrmMainNew()
         FFrmMain.FFrmDebug = New FrmDebug()
@@ -132,10 +132,10 @@ Public Class DocumentJobs
     End Function
 
     ''' <summary>
-    ''' A confirming document (181-И, code 02_3, from Germany, of the given currencies and sums) of the UK entered as a new
+    ''' A confirming document (181-И, code kodd, from Germany, of the given currencies and sums) of the UK entered as a new
     ''' certificate in its card from the certificate list's «Добавить» (notCalc: not counted in the totals); returns its PD_ID.
     ''' </summary>
-    Public Function AddDocument(ps As Integer, nDoc As String, sum As String, Optional valk As String = "840", Optional sumk As String = Nothing, Optional notCalc As Boolean = False) As Integer
+    Public Function AddDocument(ps As Integer, nDoc As String, sum As String, Optional valk As String = "840", Optional sumk As String = Nothing, Optional notCalc As Boolean = False, Optional kodd As String = "02_3") As Integer
         Dim frm = Open(Of FrmMDI_SPD)(MDI.MDIForm.SPD)
         Using answers = New ModalAnswers() With {.Yes = True}
             answers.Answer(Of FrmSPR_CONFIRMD_181I)(
@@ -144,7 +144,7 @@ Public Class DocumentJobs
                     d.tbD_PRED.Text = "02.05.2024"
                     d.tbD_DOC.Text = "01.05.2024"
                     d.tbN_GTD.Text = nDoc
-                    d.cmbKODD.SelectedIndex = d.cmbKODD.FindString("02_3")
+                    d.cmbKODD.SelectedIndex = d.cmbKODD.FindString(kodd)
                     d.cmbPRIZ_POST.SelectedIndex = 0
                     d.cmbKODS.SelectedIndex = d.cmbKODS.FindString("276")
                     d.cmbVALP.Text = "840"

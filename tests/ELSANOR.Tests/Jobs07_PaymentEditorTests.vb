@@ -198,7 +198,7 @@ Public Class Jobs07_PaymentEditorTests
                     Assert.Equal("", name.Text)
                     kodop.Text = "11100"
                     Raise(kodop, "OnLostFocus")
-                    Assert.Equal("Расчеты за вывезенные товары", name.Text)
+                    Assert.Equal("Расчеты за ввозимые товары", name.Text)
 
                     Pick(f, "cmbVALP", "840")
                     Dim sump = Control(Of TextBox)(f, "tbSUMP")

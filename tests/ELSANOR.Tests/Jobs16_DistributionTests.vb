@@ -251,28 +251,37 @@ Public Class Jobs16_DistributionTests
         End Try
     End Sub
 
-    ' 16.25 Mass distribution of PD over payments for one client: each kind checked (export of goods, import of
-    ' services, the others cleared) is distributed by its own procedure, in the form's order, and reported finished;
-    ' the kinds left unchecked are not run. The client's export contract holds a PD of 300 (1 February) and one of 400
-    ' (25 January), payments of 500 (20 January) and 100 (15 January) in USD: earliest first, the 400 takes the 100 and
-    ' 300 of the 500, the 300 the 200 left. A closed PD, a PD in EUR, a PD of another contract and a PD of services (export
-    ' of services not checked), all earlier, are left.
+    ' 16.25 Mass distribution of PD over payments for one client: each kind checked (export of goods and of services,
+    ' import of services, import of goods cleared) is distributed by its own procedure, in the form's order, and reported
+    ' finished; the kinds left unchecked are not run. The client's export contract holds a PD of 300 (1 February) and one
+    ' of 400 (25 January, «ВЫВОЗ» as the PD card sends it), payments of 500 (20 January) and 100 (15 January) in USD:
+    ' earliest first, the 400 takes the 100 and 300 of the 500, the 300 the 200 left. A closed PD, a PD in EUR, a PD of
+    ' another contract and a PD «ВВОЗ» (import of goods not checked), all earlier, are left. A services PD of 50 (03_3, its
+    ' card offers no direction) takes all of a services payment of 30 (20100), both typed in their cards under a UK of another
+    ' export contract.
     <Fact>
     Public Sub MassDistribution_RunsEachCheckedKindForTheClient()
         Dim name As String = Nothing
         Dim ids = New Jobs16_MoreTests(db).NewContractWithPdAndPayment("Массовое", name)
-        Dim pd = Function(contract As Integer, d As Date, valk As String, sum As Decimal, kodd As String) Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@PD_ID", "@RESIDENT_ID", ids(0),
-                     "@DOG_ID", contract, "@DOG_NPP", 1, "@N_GTD", "10000000/" & d.ToString("ddMMyy") & "/0000001", "@KODD", kodd, "@D_DOC", d, "@VALK", valk, "@SUMK", sum)
-        Dim early = pd(ids(3), New Date(2026, 1, 25), "840", 400D, "01_3")
+        Dim pd = Function(contract As Integer, d As Date, valk As String, sum As Decimal, kodd As String, direction As Object) Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@PD_ID", "@RESIDENT_ID", ids(0),
+                     "@DOG_ID", contract, "@DOG_NPP", 1, "@N_GTD", "10000000/" & d.ToString("ddMMyy") & "/0000001", "@KODD", kodd, "@DIRECTION", direction, "@D_DOC", d, "@VALK", valk, "@SUMK", sum)
+        Dim early = pd(ids(3), New Date(2026, 1, 25), "840", 400D, "01", "2")
         Dim earlyPaid = Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", ids(0), "@DOG_ID", ids(3), "@DOG_NPP", 1,
                                "@DIRECTION", "1", "@KODOP", "10100", "@D_REFER", New Date(2026, 1, 15), "@VALK", "840", "@SUMK", 100D)
-        Dim closed = pd(ids(3), New Date(2026, 1, 21), "840", 100D, "01_3")
+        Dim closed = pd(ids(3), New Date(2026, 1, 21), "840", 100D, "01_3", DBNull.Value)
         Rows(db.ConnectionString(), "SPR_CONFIRM_CLOSE_OPEN", "@RESIDENT_ID", ids(0), "@PD_ID", closed, "@UID", BCCAS.Current.User.UID, "@PR_CLOSE", "*")
-        Dim euro = pd(ids(3), New Date(2026, 1, 22), "978", 200D, "01_3")
-        Dim services = pd(ids(3), New Date(2026, 1, 24), "840", 50D, "03_3")
+        Dim euro = pd(ids(3), New Date(2026, 1, 22), "978", 200D, "01_3", DBNull.Value)
+        Dim imported = pd(ids(3), New Date(2026, 1, 24), "840", 50D, "01", "1")
+        Dim services As Integer
+        Using jobs As New DocumentJobs(db, ids(0))
+            Dim uk = Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", ids(0), "@NAMER", name, "@N_PS", "26010025/1000/0000/1/1", "@D_PS", New Date(2026, 1, 15),
+                            "@DOG_ID", jobs.AddContract("У-" & ids(0)), "@DOG_NPP", 1)
+            jobs.AddPayment("30", kodop:="20100", nPS:="26010025/1000/0000/1/1")
+            services = jobs.AddDocument(uk, "АКТ-" & ids(0), "50", kodd:="03_3")
+        End Using
         Dim dog = Insert(db.ConnectionString(), "DOGOVOR_INSERT", "@DOG_ID", "@RESIDENT_ID", ids(0), "@DOG_NPP", 1, "@VID_KONTR", "1",
                          "@N_KONTR", "И-" & ids(0) & "-2", "@D_KONTR", New Date(2026, 1, 11))
-        Dim other = pd(dog, New Date(2026, 1, 23), "840", 150D, "01_3")
+        Dim other = pd(dog, New Date(2026, 1, 23), "840", 150D, "01_3", DBNull.Value)
         Dim main = MainWindow()
         Try
             Using answers = New ModalAnswers()
@@ -282,12 +291,14 @@ Public Class Jobs16_DistributionTests
                         Run(f, "btnClear_Click")
                         f.ChkImport_Usl.Checked = True
                         f.ChkExport_Tov.Checked = True
+                        f.ChkExport_Usl.Checked = True
                         Run(f, "btnRun_Click")
                         Assert.True(f.BtnRun.Enabled)
                     End Sub)
                 Run(main, "mnuRaspredAll_Click")
                 Assert.Equal({"Массовое распределение ПД на Платежи: Распределение ПД на Платежи (Экспорт товаров) завершено. OK",
-                              "Массовое распределение ПД на Платежи: Распределение ПД на Платежи (Импорт услуг) завершено. OK"}, answers.Texts)
+                              "Массовое распределение ПД на Платежи: Распределение ПД на Платежи (Импорт услуг) завершено. OK",
+                              "Массовое распределение ПД на Платежи: Распределение ПД на Платежи (Экспорт услуг) завершено. OK"}, answers.Texts)
             End Using
             ' What is left of each PD, and the payments the 400 went to with what is left of them, as «Распределение ПД» shows them.
             Dim left As New Dictionary(Of Integer, Decimal), onEarly As New Dictionary(Of Integer, Decimal), paymentsLeft As New List(Of Decimal)
@@ -315,7 +326,8 @@ Public Class Jobs16_DistributionTests
             Assert.Equal(100D, left(closed))
             Assert.Equal(200D, left(euro))
             Assert.Equal(150D, left(other))
-            Assert.Equal(50D, left(services))
+            Assert.Equal(50D, left(imported))
+            Assert.Equal(20D, left(services))
             Assert.Equal(2, onEarly.Count)
             Assert.Equal(100D, onEarly(earlyPaid))
             Assert.Equal(300D, onEarly(ids(2)))
