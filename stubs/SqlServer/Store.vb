@@ -25,6 +25,8 @@ Public Class SqlStore
         Public Aliases As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
         ''' <summary>A later set written TABLE/COLUMN:first,...: the rows of TABLE whose COLUMN is that of a selected row.</summary>
         Public Links As New Dictionary(Of Integer, String())
+        ''' <summary>What refuses a delete, in order (the fifth column): PR_CLOSE=code, TABLE=code or TABLE/COLUMN=code (Refused).</summary>
+        Public Refusals As New List(Of String)
     End Class
 
     Private Class Table
@@ -62,6 +64,7 @@ Public Class SqlStore
                     Next
                 Next
             End If
+            If f.Length > 4 Then p.Refusals = f(4).Split(","c).Where(Function(x) x <> "").ToList()
             procs(f(0)) = p
             Dim ent = If(p.Table <> "", p.Table, Split(f(0)).Item1)
             If p.Key <> "" AndAlso ent <> "" AndAlso Not keys.ContainsKey(ent) Then keys(ent) = p.Key
@@ -137,7 +140,8 @@ Public Class SqlStore
             If name.EndsWith("_CLEAR") Then Return Cleared(name.Substring(0, name.Length - "_CLEAR".Length), args)
             If name.EndsWith("_DECADE_DELETE") Then Return Cleared(name.Substring(0, name.Length - "_DECADE_DELETE".Length), args)
             If name = "RESIDENTS_GROUP_DELETE" Then Cleared("RESIDENTS_GROUPS", args)
-            If name = "RESIDENTS_DELETE" AndAlso ClientInUse(args) IsNot Nothing Then Return ClientInUse(args)
+            Dim refusal = Refused(name, args)
+            If refusal IsNot Nothing Then Return refusal
             If name = "RESIDENTS_DELETE" OrElse name = "RESIDENTS_DELETE_ALL" Then ClientRowsDeleted(args)
             If name = "SPR_CONFIRM_DELETE" Then Return DeleteCertificate(args)
             ' DOGOVOR_SELECT_NO_UK (11.37) lists the client's contracts no UK is registered on, as the contract list's «без УК» (@FLAG_UK 0);
@@ -2398,21 +2402,31 @@ Public Class SqlStore
         Return StatusAnswer(0)
     End Function
 
-    ''' <summary>RESIDENTS_DELETE refuses a client that still has records of its own (FrmMDI_RESIDENTS.Delete's codes): UK (PS)
-    ''' 400, PD (SPR_CONFIRM) 410, currency operations (SPR_VAL_OPR) 420, certificates of RUB receipts (SPR_RUB) 430, payments
-    ''' (OPLATA) 450, contracts (DOGOVOR) 470, the first found; Nothing when there are none (the client is deleted).</summary>
-    Private Function ClientInUse(args As List(Of SqlArg)) As CallResult
-        Dim client = args.FirstOrDefault(Function(a) a.Name.Equals("RESIDENT_ID", StringComparison.OrdinalIgnoreCase))
-        Dim bank = args.FirstOrDefault(Function(a) a.Name.Equals("BANK_ID", StringComparison.OrdinalIgnoreCase))
-        If client Is Nothing Then Return Nothing
-        For Each register In {Tuple.Create("PS", 400), Tuple.Create("SPR_CONFIRM", 410), Tuple.Create("SPR_VAL_OPR", 420), Tuple.Create("SPR_RUB", 430),
-                              Tuple.Create("OPLATA", 450), Tuple.Create("DOGOVOR", 470)}
-            Dim t As Table = Nothing
-            If tables.TryGetValue(register.Item1, t) AndAlso t.Rows.Any(Function(r) Normal(Cell(r, "RESIDENT_ID")) = Normal(client.Value) AndAlso
-                                                                         (bank Is Nothing OrElse TypeOf Cell(r, "BANK_ID") Is DBNull OrElse Normal(Cell(r, "BANK_ID")) = Normal(bank.Value))) Then
-                Dim refused = StatusAnswer(register.Item2)
-                refused.Status = register.Item2
-                Return refused
+    ''' <summary>A delete its register refuses (procedures.tsv's fifth column, the first found), the rows left as they are: a row to
+    ''' delete closed for editing (PR_CLOSE=code: a payment 20, a client 2, ...), or held by a row of the same bank in another table
+    ''' (TABLE=code: with the row's key; TABLE/COLUMN=code: with it in COLUMN): a client's own records (RESIDENTS_DELETE: UK (PS)
+    ''' 400, PD 410, ...), a payment's or PD's distribution links (RASPRED 300; a refund's, RASPRED_VOZV, 310). Nothing when
+    ''' none refuses (the delete goes on).</summary>
+    Private Function Refused(name As String, args As List(Of SqlArg)) As CallResult
+        Dim info As ProcInfo = Nothing
+        If Not procs.TryGetValue(name, info) OrElse info.Refusals.Count = 0 Then Return Nothing
+        Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#") AndAlso Not IsStatus(a.Name)).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim tableName = If(info.Table <> "", info.Table, Split(name).Item1)
+        If tableName = "UK" Then tableName = "PS"
+        Dim key As String = info.Key, t As Table = Nothing
+        If key = "" Then keys.TryGetValue(tableName, key)
+        If Not tables.TryGetValue(tableName, t) Then Return Nothing
+        Dim rows = t.Rows.Where(Function(r) IsKeyRow(r, passed, key)).ToList()
+        Dim sameBank = Function(h As Dictionary(Of String, Object)) Not passed.ContainsKey("BANK_ID") OrElse TypeOf Cell(h, "BANK_ID") Is DBNull OrElse Normal(Cell(h, "BANK_ID")) = Normal(passed("BANK_ID"))
+        For Each refusal In info.Refusals
+            Dim what = refusal.Split("="c)(0).Split("/"c), code = CInt(refusal.Split("="c)(1)), holders As Table = Nothing
+            Dim column = If(what.Length > 1, what(1), key)
+            If If(what(0) = "PR_CLOSE", rows.Any(Function(r) Not TypeOf Cell(r, "PR_CLOSE") Is DBNull),
+                  tables.TryGetValue(what(0), holders) AndAlso rows.Any(Function(r) holders.Rows.Any(Function(h) Normal(Cell(h, column)) = Normal(Cell(r, key)) AndAlso sameBank(h)))) Then
+                Dim res = StatusAnswer(code)
+                res.Status = code
+                res.Outputs("RC") = code
+                Return res
             End If
         Next
         Return Nothing

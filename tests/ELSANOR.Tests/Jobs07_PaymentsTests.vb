@@ -42,6 +42,31 @@ Public Class Jobs07_PaymentsTests
             jobs.Answering(Sub() frm.Delete(), DialogResult.Yes)
             Assert.Equal(0, jobs.Rows("OPLATA_SEL_BY_ID", "@OPL_ID", opl).Rows.Count)
             Assert.Empty(Listed(frm))
+
+            ' A payment of a UK distributed by hand onto its PD («Распределение платежей») is refused with the register's
+            ' message; it stays, with its link.
+            Dim ps = jobs.RegisterUK()
+            Dim pd = jobs.AddDocument(ps, "ГТД-1", "40")
+            Dim paid = jobs.AddPayment("100", nPS:=CStr(jobs.Rows("PS_SELECT_BY_ID", "@PS_ID", ps).Rows(0)("N_PS")))
+            Using answers = New ModalAnswers()
+                answers.Answer(Of FrmRaspOplata)(
+                    Sub(f)
+                        f.gridOplata.CurrentCell = f.gridOplata.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("OPL_ID").Value) = paid).Cells("OPL_ID")
+                        Run(f, "btnRaspPD_Click")
+                    End Sub)
+                answers.Answer(Of FrmRaspOplataSPR_CONFIRM)(
+                    Sub(f)
+                        f.gridHandN.CurrentCell = f.gridHandN.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("HN_PD_ID").Value) = pd).Cells("HN_PD_ID")
+                        f.TxtSumRasp.Text = "40,00"
+                        Run(f, "btnHandRasp_Click")
+                    End Sub)
+                Run(FFrmMain, "mnuRaspredOplata_Click")
+            End Using
+            frm = jobs.Open(Of FrmMDI_OPLATA)(MDI.MDIForm.Oplata)
+            jobs.Answering(Sub() frm.Delete(), DialogResult.Yes, DialogResult.OK)
+            Assert.Contains(jobs.Messages, Function(t) t.Contains("Платеж распределен на Подтверждающие документы"))
+            Assert.Equal({paid}, Listed(frm))
+            Assert.Equal({pd}, jobs.Rows("SPR_CONFIRM_SELECT_RASPRED", "@RESIDENT_ID", jobs.ResidentID, "@OPL_ID", paid).Rows.Cast(Of DataRow).Select(Function(r) CInt(r("PD_ID"))))
         End Using
     End Sub
 

@@ -131,6 +131,13 @@ Public Class Jobs09_ConfirmingDocumentsTests
             Dim a = jobs.AddDocument(jobs.RegisterUK(), "ГТД-1", "10")
             Dim frm = jobs.Open(Of FrmMDI_PD)(MDI.MDIForm.PD)
 
+            ' Closed for editing («Закрыть для редактирования»), it is refused with the register's message and stays.
+            jobs.Answering(Sub() frm.Lock())
+            jobs.Answering(Sub() frm.Delete(), DialogResult.Yes, DialogResult.OK)
+            Assert.Contains(jobs.Messages, Function(t) t.Contains("Документ закрыт для редактирования"))
+            Assert.Equal(1, jobs.Rows("SPR_CONFIRM_SELECT_BY_ID", "@PD_ID", a).Rows.Count)
+            jobs.Answering(Sub() frm.Lock())
+
             jobs.Answering(Sub() frm.Delete(), DialogResult.Yes)
 
             Assert.Equal(0, jobs.Rows("SPR_CONFIRM_SELECT_BY_ID", "@PD_ID", a).Rows.Count)
