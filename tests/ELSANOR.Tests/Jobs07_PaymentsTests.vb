@@ -66,7 +66,7 @@ Public Class Jobs07_PaymentsTests
             jobs.Answering(Sub() frm.Delete(), DialogResult.Yes, DialogResult.OK)
             Assert.Contains(jobs.Messages, Function(t) t.Contains("Платеж распределен на Подтверждающие документы"))
             Assert.Equal({paid}, Listed(frm))
-            Assert.Equal({pd}, jobs.Rows("SPR_CONFIRM_SELECT_RASPRED", "@RESIDENT_ID", jobs.ResidentID, "@OPL_ID", paid).Rows.Cast(Of DataRow).Select(Function(r) CInt(r("PD_ID"))))
+            Assert.Equal(40D, CDec(jobs.Rows("OPLATA_SELECT_FOR_RASPRED", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single(Function(r) CInt(r("OPL_ID")) = paid)("SUMK_RASP_PD")))
         End Using
     End Sub
 
