@@ -208,9 +208,7 @@ Public Class SqlStore
             End If
             If info Is Nothing Then info = New ProcInfo With {.Table = ""}
             Dim sv = Split(name)
-            Dim tableName = If(info.Table <> "", info.Table, sv.Item1)
-            ' Registered contracts (UK_*) are the rows of the deal passports' table PS under the forms of 181-И.
-            If tableName.Equals("UK", StringComparison.OrdinalIgnoreCase) Then tableName = "PS"
+            Dim tableName = TableOf(name, info)
             Dim verb = sv.Item2
             ' PS_UK_CONVERT brings a passport to the form of 181-И or back: its row takes the passed PRIZ_138.
             If name = "PS_UK_CONVERT" Then tableName = "PS" : verb = "UPDATE"
@@ -2418,6 +2416,13 @@ Public Class SqlStore
         Return StatusAnswer(0)
     End Function
 
+    ''' <summary>The table a procedure works on: its line's, else the name before the verb; registered contracts (UK_*) are
+    ''' the rows of the deal passports' table PS under the forms of 181-И.</summary>
+    Private Shared Function TableOf(name As String, info As ProcInfo) As String
+        Dim tableName = If(info.Table <> "", info.Table, Split(name).Item1)
+        Return If(tableName.Equals("UK", StringComparison.OrdinalIgnoreCase), "PS", tableName)
+    End Function
+
     ''' <summary>A delete its register refuses (procedures.tsv's fifth column, the first found), the rows left as they are: a row to
     ''' delete closed for editing (PR_CLOSE=code: a payment 20, a client 2, ...), or held by a row of the same bank in another table
     ''' (TABLE=code: with the row's key; TABLE/COLUMN=code: with it in COLUMN): a client's own records (RESIDENTS_DELETE: UK (PS)
@@ -2427,8 +2432,7 @@ Public Class SqlStore
         Dim info As ProcInfo = Nothing
         If Not procs.TryGetValue(name, info) OrElse info.Refusals.Count = 0 Then Return Nothing
         Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#") AndAlso Not IsStatus(a.Name)).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
-        Dim tableName = If(info.Table <> "", info.Table, Split(name).Item1)
-        If tableName = "UK" Then tableName = "PS"
+        Dim tableName = TableOf(name, info)
         Dim key As String = info.Key, t As Table = Nothing
         If key = "" Then keys.TryGetValue(tableName, key)
         If Not tables.TryGetValue(tableName, t) Then Return Nothing
