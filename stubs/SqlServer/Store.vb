@@ -2867,10 +2867,12 @@ Public Class SqlStore
             End If
         End If
         ' VIOLATIONS_SELECT @PR_TO_REPORT (the list's «Запись включена в ЭС», ЭВБК's violations): 1 the violations included in
-        ' the ES (PR_IN, Joined), 2 the others.
+        ' the ES (PR_IN, Joined), 2 the others; @PR_CLOSE («Запись открыта для коррекции» / «закрыта»): 1 those open (no
+        ' PR_CLOSE), 2 those closed.
         If name = "VIOLATIONS_SELECT" Then
-            Dim included = take("PR_TO_REPORT")
+            Dim included = take("PR_TO_REPORT"), closed = take("PR_CLOSE")
             If included = "1" OrElse included = "2" Then rules.Add(Function(r) (TypeOf Value(r, "PR_IN") Is DBNull) = (included = "2"))
+            If closed = "1" OrElse closed = "2" Then rules.Add(Function(r) has(r, "PR_CLOSE") = (closed = "2"))
         End If
         ' The search (FIND_*) sends a date as @X and @X_END (the start day again when no range is shown; NULL: open): @X is
         ' the range's start, as @X_BEG.

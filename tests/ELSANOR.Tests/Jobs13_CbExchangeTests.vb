@@ -512,7 +512,8 @@ Public Class Jobs13_CbExchangeTests
     ' every other violation as it was.
     ' 13.21 The list shows both «Включено в ЭС»; the row menu offers «Исключить из ЭС» on the second, which takes it out
     ' (the menu then offers «Включить в ЭС», which brings it back); the edited first stays included, and the filter
-    ' «Запись включена в ЭС» lists it, «Запись не включена в ЭС» the second while it is out.
+    ' «Запись включена в ЭС» lists it, «Запись не включена в ЭС» the second while it is out. «Закрыть для редактирования»
+    ' then closes the second: «Запись открыта для коррекции» lists the first, «Запись закрыта для коррекции» the second.
     <Fact>
     Public Sub Violations_AddedByHandIsSavedAndListed()
         Dim nPs As String = Nothing, psID As Integer
@@ -541,33 +542,38 @@ Public Class Jobs13_CbExchangeTests
                     other = CInt(grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CDec(r.Cells("SUM_VIOLATION").Value) = 3000D AndAlso CInt(r.Cells("RESIDENT_ID").Value) = client).Cells("VIOLATION_ID").Value)
                     ' The two rows' «Включено в ЭС» as the list shows it: «+» marked, «-» empty.
                     Dim shown = Sub() marks.Add(String.Join(" ", {edited, other}.Select(Function(id) If(IsDBNull(grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("VIOLATION_ID").Value) = id).Cells("PR_IN").Value), "-", "+"))))
-                    ' The row menu opened over the second violation, its «Включить/исключить» clicked.
-                    Dim toggle = Sub()
+                    ' The row menu opened over the second violation, its «Включить/исключить» (or «Открыть/закрыть») clicked.
+                    Dim toggle = Sub(menu As String)
                                      Dim row = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("VIOLATION_ID").Value) = other)
                                      grid.SetCurrentRow(New BCCAS.Data.PrimaryKey From {{"RESIDENT_ID", client}, {"VIOLATION_ID", other}, {"VIOLATION_NPP", row.Cells("VIOLATION_NPP").Value}})
                                      grid.CurrentCell = grid.CurrentRow.Cells("SUM_VIOLATION")
                                      Dim cell = grid.GetCellDisplayRectangle(grid.CurrentCell.ColumnIndex, grid.CurrentCell.RowIndex, False)
                                      f.DocumentsContextMenu.Show(grid, New Point(cell.X + cell.Width \ 2, cell.Y + cell.Height \ 2))
-                                     Dim item = Field(Of ToolStripMenuItem)(f, "menuIncludeInES")
+                                     Dim item = Field(Of ToolStripMenuItem)(f, menu)
                                      offered.Add(item.Text)
                                      Run(f, "DocumentsContextMenu_ItemClicked", f.DocumentsContextMenu, New ToolStripItemClickedEventArgs(item))
                                      shown()
                                  End Sub
                     shown()
-                    toggle()
+                    toggle("menuIncludeInES")
                     grid.SetCurrentRow(editedKey)
                     Run(f, "btnEdit_Click")
                     For Each r In grid.Rows.Cast(Of DataGridViewRow)()
                         after(CInt(r.Cells("VIOLATION_ID").Value)) = CDec(r.Cells("SUM_VIOLATION").Value)
                     Next
                     shown()
-                    ' «Включение в ЭС»: «Запись включена в ЭС», then «Запись не включена в ЭС»: which of the two each lists.
-                    For Each choice In {1, 2, 0}
-                        Field(Of ComboBox)(f, "cmbPR_TO_REP").SelectedIndex = choice
-                        f.BtnRunFilter.PerformClick()
-                        If choice > 0 Then filtered.Add(String.Join(" ", {edited, other}.Where(Function(id) grid.Rows.Cast(Of DataGridViewRow).Any(Function(r) CInt(r.Cells("VIOLATION_ID").Value) = id))))
-                    Next
-                    toggle()
+                    ' A filter's first choice, then its second (the state: open, closed): which of the two each lists.
+                    Dim filter = Sub(combo As String)
+                                     For Each choice In {1, 2, 0}
+                                         Field(Of ComboBox)(f, combo).SelectedIndex = choice
+                                         f.BtnRunFilter.PerformClick()
+                                         If choice > 0 Then filtered.Add(String.Join(" ", {edited, other}.Where(Function(id) grid.Rows.Cast(Of DataGridViewRow).Any(Function(r) CInt(r.Cells("VIOLATION_ID").Value) = id))))
+                                     Next
+                                 End Sub
+                    filter("cmbPR_TO_REP")
+                    toggle("menuIncludeInES")
+                    toggle("menuLock")
+                    filter("cmbLockUnlock")
                 End Sub).
             Answer(Of FrmQuestion)(Sub(f) f.btnAdd.PerformClick()).
             Answer(Of Frm4498U_List_TYPES_VIOLATIONS)(
@@ -598,9 +604,9 @@ Public Class Jobs13_CbExchangeTests
             End Try
             Assert.Contains(answers.Texts, Function(t) t.Contains("Нарушение добавлено в базу данных."))
         End Using
-        Assert.Equal({"Исключить из ЭС", "Включить в ЭС"}, offered)
-        Assert.Equal({"+ +", "+ -", "+ -", "+ +"}, marks)
-        Assert.Equal({edited.ToString(), other.ToString()}, filtered)
+        Assert.Equal({"Исключить из ЭС", "Включить в ЭС", "Закрыть для редактирования"}, offered)
+        Assert.Equal({"+ +", "+ -", "+ -", "+ +", "+ +"}, marks)
+        Assert.Equal({edited.ToString(), other.ToString(), edited.ToString(), other.ToString()}, filtered)
         Dim saved = Rows(db.ConnectionString(), "VIOLATIONS_SELECT", "@RESIDENT_ID", client).Rows.Cast(Of DataRow).OrderBy(Function(r) CDec(r("SUM_VIOLATION"))).ToList()
         Assert.All(saved, Sub(r) Assert.Equal({CStr(norm), "840", "01.03.2024"}, {CStr(r("VIOLATION_TYPE")), CStr(r("KOD_VAL")), CDate(r("DATE_VIOLATION")).ToString("dd.MM.yyyy")}))
         Assert.All(saved, Sub(r) Assert.Contains(CInt(r("VIOLATION_ID")), listed))
