@@ -123,8 +123,8 @@ Public Class SqlStore
             If name = "PS_MOD_LOAD_SELNEZO" Then name = "UK_MOD_INSERT"
             ' A UK received from the client bank (PS_LOAD_SELNEZO) answers the PS_ID of the client's UK of its number (FindLoaded);
             ' a PD or currency operation received (SPR_CONFIRM_LOAD_SELNEZO, SPR_VAL_OPR_LOAD_SELNEZO) is kept as the client's under
-            ' the UK of its PS__N_PS (none when empty), as SPR_CONFIRM_INSERT and SPR_VAL_OPR_INSERT keep theirs. A UK number the
-            ' client does not hold (PS_ID 0) is not taken: RC 10.
+            ' the UK of its PS__N_PS (an operation's none when empty), as SPR_CONFIRM_INSERT and SPR_VAL_OPR_INSERT keep theirs. A UK
+            ' number the client does not hold (PS_ID 0; a PD's empty one too: a PD is kept per UK) is not taken: RC 10.
             If name = "PS_LOAD_SELNEZO" OrElse name = "SPR_CONFIRM_LOAD_SELNEZO" OrElse name = "SPR_VAL_OPR_LOAD_SELNEZO" Then
                 FindLoaded(name, args)
                 If Normal(args.First(Function(a) a.Name.Equals("PS_ID", StringComparison.OrdinalIgnoreCase)).Value) = "0" Then Return StatusAnswer(10)
@@ -1170,11 +1170,11 @@ Public Class SqlStore
             End If
         Else
             ' A record received from the client bank (*_LOAD_SELNEZO) names its UK by N_PS (a UK) or PS__N_PS and is answered in
-            ' @PS_ID: that UK's, none without a number, 0 for a number the client does not hold.
+            ' @PS_ID: that UK's, none without a number (a PD's 0: it is kept per UK), 0 for a number the client does not hold.
             Dim received = name.EndsWith("_LOAD_SELNEZO"), number = If(name = "PS_LOAD_SELNEZO", "N_PS", "PS__N_PS")
             If received Then
                 If Not args.Any(Function(a) a.Name.Equals("PS_ID", StringComparison.OrdinalIgnoreCase)) Then args.Add(New SqlArg With {.Name = "PS_ID"})
-                answer("PS_ID", If(given(number), CObj(0), DBNull.Value))
+                answer("PS_ID", If(given(number) OrElse name = "SPR_CONFIRM_LOAD_SELNEZO", CObj(0), DBNull.Value))
             End If
             If Not given(number) OrElse Not tables.TryGetValue("PS", t) Then Return
             Dim found = t.Rows.FirstOrDefault(Function(r) Normal(Cell(r, "BANK_ID")) = Normal(passed("BANK_ID")) AndAlso

@@ -119,7 +119,7 @@ Public Class Jobs15_ClientExchangeTests
         changes.Rows.Add(nContract, "1", "2024-03-15", "ДС-1", "1")
         changes.Rows.Add(nCredit, "1", "2024-03-18", "ДС-7", "1")
         ' The certificates as the window lists them (*_ALL: one row a certificate) and their rows (U_SPR_CONFIRM, U_SPR_VAL_OPR,
-        ' as DSetSELNEZO declares them): PD certificate 11 of two rows, 12 under the UK not held, operations certificate 21.
+        ' as DSetSELNEZO declares them): PD certificate 11 of two rows, 12 under the UK not held, 13 with no UK number, operations certificate 21.
         For Each c In {"U_SPR_CONFIRM_ALL:SELECT_FLAG,PS_ID,SPR_ID,PS__N_PS,NPP_COUNT", "U_SPR_CONFIRM:SELECT_FLAG,PS_ID,SPR_ID,NPP,N_GTD,PS__N_PS",
                        "U_SPR_VAL_OPR_ALL:SELECT_FLAG,SPR_ID,NPP_COUNT", "U_SPR_VAL_OPR:SELECT_FLAG,SPR_ID,NPP,N_UVED,KODOP,SUMP,PS__N_PS"}
             Dim table = sent.Tables.Add(c.Split(":"c)(0))
@@ -129,14 +129,16 @@ Public Class Jobs15_ClientExchangeTests
         Next
         sent.Tables("U_SPR_CONFIRM_ALL").Rows.Add(False, "201", "11", nContract, "2")
         sent.Tables("U_SPR_CONFIRM_ALL").Rows.Add(False, "203", "12", "26129999/1481/0000/2/1", "1")
+        sent.Tables("U_SPR_CONFIRM_ALL").Rows.Add(False, "", "13", "", "1")
         sent.Tables("U_SPR_CONFIRM").Rows.Add(False, "201", "11", "1", "10702010/010124/0000001", nContract)
         sent.Tables("U_SPR_CONFIRM").Rows.Add(False, "201", "11", "2", "10702010/010124/0000003", nContract)
         sent.Tables("U_SPR_CONFIRM").Rows.Add(False, "203", "12", "1", "10702010/010124/0000002", "26129999/1481/0000/2/1")
+        sent.Tables("U_SPR_CONFIRM").Rows.Add(False, "", "13", "1", "10702010/010124/0000004", "")
         sent.Tables("U_SPR_VAL_OPR_ALL").Rows.Add(False, "21", "1")
         sent.Tables("U_SPR_VAL_OPR").Rows.Add(False, "21", "1", "5", "10100", 150.5D, nCredit)
         sent.WriteXml(xml)
         sent.WriteXmlSchema(xml & ".s")
-        Dim counts As String = Nothing, name As String = Nothing, canLoad As Boolean, protocol As String = Nothing, operations As String() = Nothing
+        Dim counts As String = Nothing, name As String = Nothing, canLoad As Boolean, protocol As String = Nothing, operations As String() = Nothing, certificates As String() = Nothing
         Dim protocols = gPathProtokol, notepads = Running("notepad.exe")
         gPathProtokol = Path.GetTempPath()
         Try
@@ -167,18 +169,23 @@ Public Class Jobs15_ClientExchangeTests
             Run(main, "mnuVO_Click")
             operations = CType(DirectCast(main.GetMDIForm(MDI.MDIForm.VO), FrmMDI_VO).Table, DataGridView).Rows.Cast(Of DataGridViewRow).
                 Select(Function(r) String.Join(" ", {"N_UVED", "KODOP", "SUMP", "N_PS"}.Select(Function(c) Convert.ToString(r.Cells(c).Value)))).ToArray()
+            ' The client's PD certificates («Справки о подтверждающих документах»).
+            Run(main, "mnuSprConfirm_Click")
+            certificates = CType(DirectCast(main.GetMDIForm(MDI.MDIForm.SPD), FrmMDI_SPD).GridSPD, DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) Convert.ToString(r.Cells("SPR_ID").Value)).ToArray()
         Finally
             CloseMainWindow()
             gPathProtokol = protocols
             File.Delete(xml)
             File.Delete(xml & ".s")
         End Try
-        Assert.Equal("3/2", counts)
+        Assert.Equal("3/3", counts)
         Assert.Equal("ООО «Участник ВЭД»", name)
         Assert.True(canLoad)
-        ' The protocol: the UK and the PD of a UK number the client does not hold not taken.
+        ' The protocol: the UK and the PD of a UK number the client does not hold, and the PD of none, not taken; nor kept.
         Assert.Contains("УК № 26129999/1481/0000/2/1 - не принят (код ", protocol)
         Assert.Contains("Справка о ПД ID 12 - не принята (код ", protocol)
+        Assert.Contains("Справка о ПД ID 13 - не принята (код 10)", protocol)
+        Assert.Equal({"11"}, certificates)
         ' The currency operation received (its number, code and sum), under its UK.
         Assert.Equal({"5 10100 150,5 " & nCredit}, operations)
         ' The UK cards' «Сведения о внесении изменений»: the change received, with its number, date and document.
