@@ -36,6 +36,8 @@ Public Class Jobs08_CurrencyOperationsTests
 
             Assert.Equal({CInt(jobs.Rows("SPR_VAL_OPR_SELECT_BY_ID", "@VO_ID", a).Rows(0)("SPR_ID"))}, Listed(frm.Table, "SPR_ID"))
             Assert.Equal({a}, Listed(frm.GridVO, "VO_ID"))
+            DocumentJobs.Handler(frm, "VOContextMenu_Opening", frm.VOContextMenu, New System.ComponentModel.CancelEventArgs())
+            Assert.Equal("Закрыть документ для редактирования", frm.VOMenuLock.Text) ' the typed operation is open
             ' «Нормативный правовой акт Банка России» and, on a contract without a UK, «Общие для всех строк номер УК или номер / дата контракта».
             Dim shown = CType(frm.Table, DataGridView).Rows(0).Cells
             Assert.Equal("181-И | К-7 / 10.01.2024", String.Format("{0} | {1}", shown("PRIZ_138_TEXT").Value, shown("SVO_N_PS").Value))

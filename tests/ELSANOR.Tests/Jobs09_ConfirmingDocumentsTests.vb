@@ -73,6 +73,8 @@ Public Class Jobs09_ConfirmingDocumentsTests
             Assert.Equal(CStr(jobs.Rows("UK_SELECT", "@PS_ID", ps).Rows(0)("N_PS")).Trim(), CType(frm.GridSPD, DataGridView).Rows(0).Cells("N_PS").Value.ToString().Trim()) ' its UK's number
             Assert.Equal("181-И", String.Format("{0}", CType(frm.GridSPD, DataGridView).Rows(0).Cells("PRIZ_138_TEXT").Value)) ' its card's instruction
             Assert.Equal({a}, Listed(frm.GridPD, "PD_ID"))
+            DocumentJobs.Handler(frm, "PDContextMenu_Opening", frm.PDContextMenu, New System.ComponentModel.CancelEventArgs())
+            Assert.Equal("Закрыть документ для редактирования", frm.PDMenuLock.Text) ' the typed document is open
             ' The list's filters, one after the other: 181-И, then all again.
             For Each item In {frm.menuFilter181, frm.menuFilterAll}
                 DocumentJobs.Handler(frm, "SPDContextMenuFilter_ItemClicked", frm.SPDContextMenuFilter, New ToolStripItemClickedEventArgs(item))
