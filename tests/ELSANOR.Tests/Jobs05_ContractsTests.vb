@@ -93,6 +93,15 @@ Public Class Jobs05_ContractsTests
             Assert.All(CType(frm.GridNPP, DataGridView).Rows.Cast(Of DataGridViewRow),
                        Sub(r) Assert.Equal(CStr(uk("N_PS")).Trim() & " | " & CDate(uk("D_PS")).ToString("dd.MM.yyyy") & " | " & Common.gBaseDate.ToString("dd.MM.yyyy"),
                                            String.Join(" | ", {"N_PS", "D_PS", "D_CLOSE"}.Select(Function(k) String.Format("{0:dd.MM.yyyy}", r.Cells(k).Value).Trim()))))
+            ' The open addendum's menu offers «Удалить» and «Закрыть…»; closed by it, «Открыть…» and no «Удалить».
+            Dim menu = Function()
+                           frm.GridNPP.SetCurrentRow(CType(frm.GridNPP, DataGridView).Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("DOG_NPP").Value) = 2).Index)
+                           DocumentJobs.Handler(frm, "NPPContextMenu_Opening", frm.NPPContextMenu, New ComponentModel.CancelEventArgs())
+                           Return frm.NPPMenuDelete.Enabled & " " & frm.NPPMenuLock.Text
+                       End Function
+            Assert.Equal("True Закрыть документ для редактирования", menu())
+            DocumentJobs.Handler(frm, "NPPContextMenu_ItemClicked", frm.NPPContextMenu, New ToolStripItemClickedEventArgs(frm.NPPMenuLock))
+            Assert.Equal("False Открыть документ для редактирования", menu())
 
             DocumentJobs.Handler(frm, "DogovorHistory")
             Assert.True(frm.SplitContainerDogovor.Panel2Collapsed)
