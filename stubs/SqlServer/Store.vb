@@ -125,7 +125,8 @@ Public Class SqlStore
             ' a PD or currency operation received (SPR_CONFIRM_LOAD_SELNEZO, SPR_VAL_OPR_LOAD_SELNEZO) is kept as the client's under
             ' the UK of its PS__N_PS (an operation's none when empty), as SPR_CONFIRM_INSERT and SPR_VAL_OPR_INSERT keep theirs. A UK
             ' number the client does not hold (PS_ID 0; a PD's empty one too: a PD is kept per UK) is not taken: RC 10.
-            If name = "PS_LOAD_SELNEZO" OrElse name = "SPR_CONFIRM_LOAD_SELNEZO" OrElse name = "SPR_VAL_OPR_LOAD_SELNEZO" Then
+            Dim received = name.EndsWith("_LOAD_SELNEZO")
+            If received Then
                 FindLoaded(name, args)
                 If Normal(args.First(Function(a) a.Name.Equals("PS_ID", StringComparison.OrdinalIgnoreCase)).Value) = "0" Then Return StatusAnswer(10)
                 If name <> "PS_LOAD_SELNEZO" Then name = name.Replace("_LOAD_SELNEZO", "_INSERT")
@@ -173,10 +174,10 @@ Public Class SqlStore
             If name.EndsWith("_FILL_PREVIOUS") Then Return FilledFromPrevious(name.Substring(0, name.Length - "_FILL_PREVIOUS".Length), args)
             If name = "F664_PERIOD_TUNER_SELECT_PREV" Then Return EarlierPeriods(args)
             ' A VBK logged as sent to the Bank of Russia is stamped with the time it was logged, a statistical form received
-            ' (STAT_INSERT) with the time it is stored (D_LOAD).
+            ' (STAT_INSERT) or a record received from the client bank (*_LOAD_SELNEZO) with the time it is stored (D_LOAD).
             ' A notice logged in a journal of letters and notices (UVED_*_LOG_INSERT) is stamped with the time it is made when its generator passes none.
             If name.StartsWith("UVED_") AndAlso name.EndsWith("_LOG_INSERT") AndAlso Not args.Any(Function(a) a.Name.Equals("DATE_MAKE", StringComparison.OrdinalIgnoreCase)) Then args.Add(New SqlArg With {.Name = "DATE_MAKE", .Value = Now})
-            Dim stamp = If(name = "SEND_LOG_VBK_4212U_INSERT", "D_SEND", If(name = "STAT_INSERT", "D_LOAD", Nothing))
+            Dim stamp = If(name = "SEND_LOG_VBK_4212U_INSERT", "D_SEND", If(name = "STAT_INSERT" OrElse received, "D_LOAD", Nothing))
             If stamp IsNot Nothing AndAlso Not args.Any(Function(a) a.Name.Equals(stamp, StringComparison.OrdinalIgnoreCase)) Then args.Add(New SqlArg With {.Name = stamp, .Value = Now})
             If name.StartsWith("XML_VBK_") AndAlso Not name.StartsWith("XML_VBK_ZAPROS") AndAlso (name.EndsWith("_INSERT") OrElse name = "XML_VBK_UPDATE") Then name = VbkSections(name, args)
             Dim formed = FormedReport(name, args)
