@@ -922,6 +922,10 @@ Public Class SqlStore
         Return Decimal.Parse(TdsType.ToText(v), NumberStyles.Float, CultureInfo.InvariantCulture)
     End Function
 
+    ''' <summary>Each document table's own date: the one DOCUMENTS_CLOSE_OPEN bounds by @D_BEG..@D_END and STAT_OVK dates a record by.</summary>
+    Private Shared ReadOnly OwnDates As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase) From {
+        {"DOGOVOR", "D_KONTR"}, {"PS", "D_PS"}, {"OPLATA", "D_REFER"}, {"SPR_CONFIRM", "D_DOC"}, {"SPR_VAL_OPR", "D_SPR"}, {"VIOLATIONS", "DATE_VIOLATION"}}
+
     ''' <summary>DOCUMENTS_CLOSE_OPEN: each kind flagged 1 gets PR_CLOSE ('*' passed, else NULL) on its rows of the given client, of
     ''' all clients when none is given: the documents (@DOGOVOR, @PS, @OPLATA, @SPR_CONFIRM, @SPR_VAL_OPR, @VIOLATIONS) whose own
     ''' date lies in @D_BEG..@D_END, the requisites (@RESIDENTS, @UPOLNOMR, @SCHET, @IN_PART, @IN_PART_BANKS), the UK (@VBK_PS)
@@ -939,11 +943,10 @@ Public Class SqlStore
         Dim inRange = New HashSet(Of String)(If(tables.TryGetValue("PS", uks), uks.Rows, New List(Of Dictionary(Of String, Object))).
             Where(Function(u) within(Cell(u, "D_PS"), "D_PS_BEG", "D_PS_END") AndAlso within(Cell(u, "D_CLOSE"), "D_CLOSE_BEG", "D_CLOSE_END")).Select(Function(u) Normal(Cell(u, "PS_ID"))))
         ' Each kind: its flag, its table and the row's own date (none for the requisites; a VBK kind's is its UK's).
-        For Each kind In {Tuple.Create("DOGOVOR", "DOGOVOR", "D_KONTR"), Tuple.Create("PS", "PS", "D_PS"), Tuple.Create("OPLATA", "OPLATA", "D_REFER"),
-                          Tuple.Create("SPR_CONFIRM", "SPR_CONFIRM", "D_DOC"), Tuple.Create("SPR_VAL_OPR", "SPR_VAL_OPR", "D_SPR"), Tuple.Create("VIOLATIONS", "VIOLATIONS", "DATE_VIOLATION"),
+        For Each kind In OwnDates.Select(Function(d) Tuple.Create(d.Key, d.Key, d.Value)).Concat({
                           Tuple.Create("RESIDENTS", "RESIDENTS", ""), Tuple.Create("UPOLNOMR", "UPOLNOMR", ""), Tuple.Create("SCHET", "SCHET", ""), Tuple.Create("IN_PART", "IN_PART", ""),
                           Tuple.Create("IN_PART_BANKS", "IN_PART_BANKS", ""), Tuple.Create("VBK_PS", "PS", ""), Tuple.Create("VBK_OPLATA", "OPLATA", ""),
-                          Tuple.Create("VBK_OPLATA", "OPLATA_VBK", ""), Tuple.Create("VBK_PD", "SPR_CONFIRM", ""), Tuple.Create("VBK_PD", "SPR_CONFIRM_VBK", "")}
+                          Tuple.Create("VBK_OPLATA", "OPLATA_VBK", ""), Tuple.Create("VBK_PD", "SPR_CONFIRM", ""), Tuple.Create("VBK_PD", "SPR_CONFIRM_VBK", "")})
             Dim t As Table = Nothing
             If Not passed.ContainsKey(kind.Item1) OrElse Normal(passed(kind.Item1)) <> "1" OrElse Not tables.TryGetValue(kind.Item2, t) Then Continue For
             For Each r In t.Rows.Where(Function(x) (Not passed.ContainsKey("RESIDENT_ID") OrElse Normal(Cell(x, "RESIDENT_ID")) = Normal(passed("RESIDENT_ID"))) AndAlso
@@ -2109,7 +2112,7 @@ Public Class SqlStore
     ''' 1 the others (entered by hand); @PR_TO_REPORT 1 those included in the ES (PR_IN, as VIOLATIONS_SELECT's), 2 the others.
     ''' STAT_OVK (11.28): per user (UID, LOGIN, UID_NAME) and register (TABLE_NAME) the records the user entered (KOL: the event
     ''' journal's additions) from @D_BEGIN to @D_END by the time of entry (@BY_DATE_ENTER 1) or by the record's own date (0:
-    ''' D_REFER, D_DOC, D_PS or D_KONTR).
+    ''' OwnDates: D_REFER of a payment, D_SPR of an operation, ...).
     ''' The UK and contract lists, each row with the client's name and its Settlement sums at @D_CALC (NULL: today), of the bank (rows of no bank:
     ''' every bank's): PS_LIST_SALDO (11.32) the UK of the clients the user marked for the saldo report (TUNER_REPORTS, report
     ''' PS_SALDO, as its form saves them); PS_LIST_ZADOL (11.34) the UK of credit agreements, @PR_CLOSE 1 on register (no
@@ -2156,12 +2159,12 @@ Public Class SqlStore
             Case "STAT_OVK"
                 Dim first = TdsType.ToDate(passed("D_BEGIN")).Date, last = TdsType.ToDate(passed("D_END")).Date, log As Table = Nothing
                 If Not tables.TryGetValue("EVENT_LOG", log) Then log = New Table()
-                ' A record's own date: that of its row (found by the ids the journal keeps) in its table.
+                ' A record's own date (OwnDates): that of its row (found by the ids the journal keeps) in its table.
                 Dim dated = Function(e As Dictionary(Of String, Object)) As Object
-                                Dim t As Table = Nothing
+                                Dim t As Table = Nothing, own As String = Nothing
                                 If Normal(passed("BY_DATE_ENTER")) <> "0" Then Return Cell(e, "EVENT_TIME")
                                 Dim row = If(tables.TryGetValue(TdsType.ToText(Cell(e, "TABLE_NAME")), t), t.Rows.FirstOrDefault(Function(x) e.Keys.Where(Function(k) k.EndsWith("_ID") AndAlso x.ContainsKey(k)).All(Function(k) Normal(x(k)) = Normal(e(k)))), Nothing)
-                                Return If(row Is Nothing, Nothing, {"D_REFER", "D_DOC", "D_PS", "D_KONTR"}.Select(Function(c) Cell(row, c)).FirstOrDefault(Function(v) TypeOf v Is Date))
+                                Return If(row Is Nothing OrElse Not OwnDates.TryGetValue(TdsType.ToText(Cell(e, "TABLE_NAME")), own), Nothing, Cell(row, own))
                             End Function
                 rows = log.Rows.Where(Function(e) Normal(Cell(e, "EVENT_NAME")) = Normal("Добавление записи") AndAlso (TypeOf Cell(e, "BANK_ID") Is DBNull OrElse Normal(Cell(e, "BANK_ID")) = Normal(passed("BANK_ID"))) AndAlso
                                                   TypeOf dated(e) Is Date AndAlso CDate(dated(e)).Date >= first AndAlso CDate(dated(e)).Date <= last).

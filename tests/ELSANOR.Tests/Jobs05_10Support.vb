@@ -103,9 +103,9 @@ Public Class DocumentJobs
 
     ''' <summary>
     ''' A currency operation (181-И, code 10100, credited, in USD, notice and contract К-7) entered as a new certificate
-    ''' in its card from the operation list's «Добавить» (under the UK numbered nPS if given); returns its VO_ID.
+    ''' in its card from the operation list's «Добавить» (under the UK numbered nPS if given), dated dSpr; returns its VO_ID.
     ''' </summary>
-    Public Function AddOperation(nUved As String, sum As String, Optional nPS As String = Nothing) As Integer
+    Public Function AddOperation(nUved As String, sum As String, Optional nPS As String = Nothing, Optional dSpr As String = "01.04.2024") As Integer
         Dim frm = Open(Of FrmMDI_VO)(MDI.MDIForm.VO)
         Using answers = New ModalAnswers() With {.Yes = True}
             answers.Answer(Of FrmSPR_VAL_OPRD_181I)(
@@ -114,7 +114,7 @@ Public Class DocumentJobs
                     d.cmbDIRECTION.SelectedIndex = d.cmbDIRECTION.FindString("1")
                     d.tbN_UVED.Text = nUved
                     d.tbD_UVED.Text = "01.04.2024"
-                    d.tbD_SPR.Text = "01.04.2024"
+                    d.tbD_SPR.Text = dSpr
                     If nPS IsNot Nothing Then d.cmbPS.SelectedIndex = d.cmbPS.FindString(nPS.Trim())
                     d.cmbKODOP.SelectedIndex = d.cmbKODOP.FindStringExact("10100")
                     d.cmbVALP.Text = "840"

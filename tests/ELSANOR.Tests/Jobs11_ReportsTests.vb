@@ -126,26 +126,31 @@ Public Class Jobs11_ReportsTests
     End Sub
 
     ' 11.28 Work statistics of the currency-control department: the user's payments entered are counted by the day of
-    ' entry (one entered now counts once more today) and by the payment's own date (January 2024).
+    ' entry (one entered now counts once more today) and by the payment's own date (January 2024), as is a currency
+    ' operation typed in its card by its own date (D_SPR, January 2024).
     <Fact>
     Public Sub WorkStatistics_CountsThePaymentsTheUserEntered()
-        Dim report = Function(since As String, till As String, byDocument As Boolean)
+        Dim report = Function(since As String, till As String, byDocument As Boolean, table As String)
                          Dim form As New FrmSTAT_OVK()
                          Dim text = Run(form, Sub()
                                                   Field(Of TextBox)(form, "tbBEG").Text = since
                                                   Field(Of TextBox)(form, "tbEND").Text = till
                                                   Field(Of RadioButton)(form, If(byDocument, "rbtnD_DOC", "rbtnD_ENTER")).Checked = True
                                               End Sub, "btnPrint_Click")
-                         ' The user's row of payments: UID | LOGIN | UID_NAME | TABLE_NAME | KOL.
+                         ' The user's row of the table's records: UID | LOGIN | UID_NAME | TABLE_NAME | KOL.
                          Return text.Split(ControlChars.Lf).Select(Function(l) l.Split("|"c).Select(Function(c) c.Trim()).ToArray()).
-                             Where(Function(c) c.Length = 5 AndAlso c(0) = CStr(BCCAS.Current.User.UID) AndAlso c(3) = "OPLATA").Select(Function(c) CInt(c(4))).DefaultIfEmpty(0).Single()
+                             Where(Function(c) c.Length = 5 AndAlso c(0) = CStr(BCCAS.Current.User.UID) AndAlso c(3) = table).Select(Function(c) CInt(c(4))).DefaultIfEmpty(0).Single()
                      End Function
         Dim today = Format(Date.Today, "dd.MM.yyyy")
-        Dim before = report(today, today, False)
+        Dim before = report(today, today, False, "OPLATA")
         Insert("OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", SavedClient("ООО «Статистика»"), "@NPP", 1, "@DIRECTION", 1, "@KODOP", "10100", "@VALP", "840",
                "@SUMP", 10D, "@D_PLAT", #1/15/2024#, "@D_REFER", #1/15/2024#, "@N_REFER", "OVK-2811", "@UID", BCCAS.Current.User.UID, "@PRIZ_138", "2")
-        Assert.Equal(before + 1, report(today, today, False))
-        Assert.True(report("01.01.2024", "31.01.2024", True) >= 1)
+        Assert.Equal(before + 1, report(today, today, False, "OPLATA"))
+        Assert.True(report("01.01.2024", "31.01.2024", True, "OPLATA") >= 1)
+        Using jobs As New DocumentJobs(db)
+            jobs.AddOperation("2811", "10", dSpr:="15.01.2024")
+        End Using
+        Assert.True(report("01.01.2024", "31.01.2024", True, "SPR_VAL_OPR") >= 1)
         Assert.Equal(#1/1/2024#, FrmSTAT_OVK.DBEG)
         Assert.Equal(0, FrmSTAT_OVK.BY_DATE_ENTER)
     End Sub
