@@ -205,6 +205,28 @@ Public Class Jobs15_ClientExchangeTests
             card.ShowDialog()
         End Using
         Assert.Equal({"10702010/010124/0000001", "10702010/010124/0000003"}, listed)
+        ' 1.3 Файл → Поиск документов, the client's PD by «Дата загрузки»: today the PD received, the day before none.
+        Dim byLoad As New List(Of String())
+        main = MainWindow()
+        Try
+            ShowMain(main)
+            Using answers As New ModalAnswers()
+                Run(main, "mnuFind_Click")
+                Dim search = FFrmSearch
+                search.tabGlobalSearch.SelectedTab = search.tabPD
+                search.cmbResidents.SelectedValue = client
+                For Each day In {Today, Today.AddDays(-1)}
+                    search.tbPD_D_LOAD.Text = day.ToString("dd.MM.yyyy")
+                    search.btnFindPD.PerformClick()
+                    byLoad.Add(search.GridPD.Rows.Cast(Of DataGridViewRow).Select(Function(r) Convert.ToString(r.Cells("N_GTD").Value)).ToArray())
+                Next
+                search.Close()
+            End Using
+        Finally
+            CloseMainWindow()
+        End Try
+        Assert.Equal({"10702010/010124/0000001", "10702010/010124/0000003"}, byLoad(0))
+        Assert.Empty(byLoad(1))
     End Sub
 
     ' 15.3 Обмен с ВК УВЭД → Что такое ВК УВЭД ?: the description beside the programme is handed to the system's
