@@ -124,12 +124,13 @@ Public Class SqlStore
             ' A UK received from the client bank (PS_LOAD_SELNEZO) answers the PS_ID of the client's UK of its number (FindLoaded);
             ' a PD or currency operation received (SPR_CONFIRM_LOAD_SELNEZO, SPR_VAL_OPR_LOAD_SELNEZO) is kept as the client's under
             ' the UK of its PS__N_PS (an operation's none when empty), as SPR_CONFIRM_INSERT and SPR_VAL_OPR_INSERT keep theirs. A UK
-            ' number the client does not hold (PS_ID 0; a PD's empty one too: a PD is kept per UK) is not taken: RC 10.
+            ' number the client does not hold (PS_ID 0; a PD's empty one too: a PD is kept per UK) is not taken: RC 10. The UK received
+            ' changes only the load date (D_LOAD) of the client's UK (procedures.tsv: PS by PS_ID): the UK's data stays the bank's.
             Dim received = name.EndsWith("_LOAD_SELNEZO")
             If received Then
                 FindLoaded(name, args)
                 If Normal(args.First(Function(a) a.Name.Equals("PS_ID", StringComparison.OrdinalIgnoreCase)).Value) = "0" Then Return StatusAnswer(10)
-                If name <> "PS_LOAD_SELNEZO" Then name = name.Replace("_LOAD_SELNEZO", "_INSERT")
+                If name = "PS_LOAD_SELNEZO" Then args.RemoveAll(Function(a) Not {"PS_ID", "UID"}.Contains(a.Name.ToUpperInvariant())) Else name = name.Replace("_LOAD_SELNEZO", "_INSERT")
             End If
             If name.StartsWith("XML_VBK_LOAD_VBK_") Then Return LoadVbk(name, args)
             If name = "PS_ALL_PEREOF" Then Return ChangeUk(args)

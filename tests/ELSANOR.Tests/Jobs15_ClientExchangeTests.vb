@@ -166,6 +166,15 @@ Public Class Jobs15_ClientExchangeTests
             ShowMain(main)
             FrmMDI_RESIDENTS.RefreshResidents(BCCAS.Data.RowSelect.Down, client)
             MDI.SelectDocument(MDI.MDIForm.Residents)
+            ' The UKs received in the UK register: blue (loaded, not authorised) until «Авторизовать» (4.3) on the toolbar, then black.
+            Run(main, "mnuUK_Click")
+            Dim ukList = DirectCast(main.GetMDIForm(MDI.MDIForm.UK), FrmMDI_UK)
+            Dim colours = Function() {contract, credit}.Select(Function(ps) ukList.GridUK.GetRowColor(ukList.GridUK.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PS_ID").Value) = ps).Index)).ToArray()
+            Assert.Equal({Color.Blue, Color.Blue}, colours())
+            ukList.Table.SetCurrentRow(New BCCAS.Data.PrimaryKey From {{"PS_ID", contract}})
+            MDI.SelectDocument(MDI.MDIForm.UK)
+            Run(main, "toolActions_ItemClicked", main.toolActions, New ToolStripItemClickedEventArgs(main.btnAuthorization))
+            Assert.Equal({Color.Black, Color.Blue}, colours())
             Run(main, "mnuVO_Click")
             operations = CType(DirectCast(main.GetMDIForm(MDI.MDIForm.VO), FrmMDI_VO).Table, DataGridView).Rows.Cast(Of DataGridViewRow).
                 Select(Function(r) String.Join(" ", {"N_UVED", "KODOP", "SUMP", "N_PS"}.Select(Function(c) Convert.ToString(r.Cells(c).Value)))).ToArray()
