@@ -32,6 +32,8 @@ Public Class Jobs06_UkPsTests
                 Single(Function(r) CInt(r.Cells("PS_ID").Value) = ps).Cells(k).FormattedValue).Trim()))
             Assert.Equal("УК | 181-И", shown(a))
             Assert.Equal("ПС | 138-И", shown(b))
+            ' A UK typed in its card (no load date) is not blue «загруженные и неавторизованные» (its end date past: purple).
+            Assert.Equal(Color.Purple, frm.GridUK.GetRowColor(CType(frm.Table, DataGridView).Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PS_ID").Value) = a).Index))
         End Using
     End Sub
 
