@@ -36,6 +36,7 @@ Public Class Jobs08_CurrencyOperationsTests
 
             Assert.Equal({CInt(jobs.Rows("SPR_VAL_OPR_SELECT_BY_ID", "@VO_ID", a).Rows(0)("SPR_ID"))}, Listed(frm.Table, "SPR_ID"))
             Assert.Equal({a}, Listed(frm.GridVO, "VO_ID"))
+            Assert.Equal(Color.Black, frm.GridSVO.GetRowColor(0)) ' typed in its card, not loaded: black
             DocumentJobs.Handler(frm, "VOContextMenu_Opening", frm.VOContextMenu, New System.ComponentModel.CancelEventArgs())
             Assert.Equal("Закрыть документ для редактирования", frm.VOMenuLock.Text) ' the typed operation is open
             ' «Нормативный правовой акт Банка России» and, on a contract without a UK, «Общие для всех строк номер УК или номер / дата контракта».

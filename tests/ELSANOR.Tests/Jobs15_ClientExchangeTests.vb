@@ -136,6 +136,8 @@ Public Class Jobs15_ClientExchangeTests
         sent.Tables("U_SPR_CONFIRM").Rows.Add(False, "", "13", "1", "10702010/010124/0000004", "")
         sent.Tables("U_SPR_VAL_OPR_ALL").Rows.Add(False, "21", "1")
         sent.Tables("U_SPR_VAL_OPR").Rows.Add(False, "21", "1", "5", "10100", 150.5D, nCredit)
+        ' Its date, a date as DSetSELNEZO declares it (the register's authorisation reads it).
+        sent.Tables("U_SPR_VAL_OPR").Columns.Add("D_SPR", GetType(Date)).Table.Rows(0)("D_SPR") = New Date(2024, 3, 20)
         sent.WriteXml(xml)
         sent.WriteXmlSchema(xml & ".s")
         Dim counts As String = Nothing, name As String = Nothing, canLoad As Boolean, protocol As String = Nothing, operations As String() = Nothing, certificates As String() = Nothing
@@ -169,6 +171,17 @@ Public Class Jobs15_ClientExchangeTests
             Run(main, "mnuVO_Click")
             operations = CType(DirectCast(main.GetMDIForm(MDI.MDIForm.VO), FrmMDI_VO).Table, DataGridView).Rows.Cast(Of DataGridViewRow).
                 Select(Function(r) String.Join(" ", {"N_UVED", "KODOP", "SUMP", "N_PS"}.Select(Function(c) Convert.ToString(r.Cells(c).Value)))).ToArray()
+            ' Received, it reads loaded and not authorised: blue.
+            Assert.Equal(Color.Blue, DirectCast(main.GetMDIForm(MDI.MDIForm.VO), FrmMDI_VO).GridVO.GetRowColor(0))
+            ' «Справки о валютных операциях»: certificate 21 received blue, its operation offered «Авторизовать документ»; authorised, both black.
+            Run(main, "mnuSprValOpr_Click")
+            Dim svo = DirectCast(main.GetMDIForm(MDI.MDIForm.SVO), FrmMDI_SVO)
+            Assert.Equal({"21"}, CType(svo.GridSVO, DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) Convert.ToString(r.Cells("SPR_ID").Value)).ToArray())
+            Assert.Equal(Color.Blue, svo.GridSVO.GetRowColor(0))
+            Run(svo, "VOContextMenu_Opening", svo.VOContextMenu, New ComponentModel.CancelEventArgs())
+            Assert.True(svo.VOMenuAuthorisation.Available AndAlso svo.VOMenuAuthorisation.Text = "Авторизовать документ", svo.VOMenuAuthorisation.Text)
+            Run(svo, "VOContextMenu_ItemClicked", svo.VOContextMenu, New ToolStripItemClickedEventArgs(svo.VOMenuAuthorisation))
+            Assert.Equal({Color.Black, Color.Black}, {svo.GridSVO.GetRowColor(0), svo.GridVO.GetRowColor(0)})
             ' The client's PD certificates («Справки о подтверждающих документах»).
             Run(main, "mnuSprConfirm_Click")
             certificates = CType(DirectCast(main.GetMDIForm(MDI.MDIForm.SPD), FrmMDI_SPD).GridSPD, DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) Convert.ToString(r.Cells("SPR_ID").Value)).ToArray()
