@@ -72,6 +72,7 @@ Public Class Jobs09_ConfirmingDocumentsTests
             Assert.Equal({spd}, Listed(frm.GridSPD, "SPR_ID"))
             Assert.Equal(CStr(jobs.Rows("UK_SELECT", "@PS_ID", ps).Rows(0)("N_PS")).Trim(), CType(frm.GridSPD, DataGridView).Rows(0).Cells("N_PS").Value.ToString().Trim()) ' its UK's number
             Assert.Equal("181-И", String.Format("{0}", CType(frm.GridSPD, DataGridView).Rows(0).Cells("PRIZ_138_TEXT").Value)) ' its card's instruction
+            Assert.Equal(Color.Black, frm.GridSPD.GetRowColor(0)) ' typed in its card: not loaded (no D_LOAD), no blue row
             Assert.Equal({a}, Listed(frm.GridPD, "PD_ID"))
             DocumentJobs.Handler(frm, "PDContextMenu_Opening", frm.PDContextMenu, New System.ComponentModel.CancelEventArgs())
             Assert.Equal("Закрыть документ для редактирования", frm.PDMenuLock.Text) ' the typed document is open

@@ -134,6 +134,9 @@ Public Class Jobs15_ClientExchangeTests
         sent.Tables("U_SPR_CONFIRM").Rows.Add(False, "201", "11", "2", "10702010/010124/0000003", nContract)
         sent.Tables("U_SPR_CONFIRM").Rows.Add(False, "203", "12", "1", "10702010/010124/0000002", "26129999/1481/0000/2/1")
         sent.Tables("U_SPR_CONFIRM").Rows.Add(False, "", "13", "1", "10702010/010124/0000004", "")
+        ' Each PD's date (D_DOC, a date as DSetSELNEZO declares it), by which its authorisation names it.
+        sent.Tables("U_SPR_CONFIRM").Columns.Add("D_DOC", GetType(Date))
+        For Each row As DataRow In sent.Tables("U_SPR_CONFIRM").Rows : row("D_DOC") = #1/10/2024# : Next
         sent.Tables("U_SPR_VAL_OPR_ALL").Rows.Add(False, "21", "1")
         sent.Tables("U_SPR_VAL_OPR").Rows.Add(False, "21", "1", "5", "10100", 150.5D, nCredit)
         sent.WriteXml(xml)
@@ -172,6 +175,22 @@ Public Class Jobs15_ClientExchangeTests
             ' The client's PD certificates («Справки о подтверждающих документах»).
             Run(main, "mnuSprConfirm_Click")
             certificates = CType(DirectCast(main.GetMDIForm(MDI.MDIForm.SPD), FrmMDI_SPD).GridSPD, DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) Convert.ToString(r.Cells("SPR_ID").Value)).ToArray()
+            ' Received, certificate 11 and its PD read loaded and not authorised (blue) in the SPD and PD registers; each PD row
+            ' offers «Авторизовать документ» and, authorised from it as the user clicks it, reads black, and so does the certificate.
+            Dim spd = DirectCast(main.GetMDIForm(MDI.MDIForm.SPD), FrmMDI_SPD)
+            Assert.Equal(Color.Blue, spd.GridSPD.GetRowColor(0))
+            Run(main, "mnuPD_Click")
+            Dim pd = DirectCast(main.GetMDIForm(MDI.MDIForm.PD), FrmMDI_PD).Table
+            Assert.Equal({Color.Blue, Color.Blue}, CType(pd, DataGridView).Rows.Cast(Of DataGridViewRow).Where(Function(r) CInt(r.Cells("RESIDENT_ID").Value) = client).Select(Function(r) pd.GetRowColor(r.Index)))
+            Run(main, "mnuSprConfirm_Click")
+            For i = 0 To spd.GridPD.RowCount - 1
+                spd.GridPD.CurrentCell = CType(spd.GridPD, DataGridView).Rows(i).Cells("N_GTD")
+                Run(spd, "PDContextMenu_Opening", spd.PDContextMenu, New ComponentModel.CancelEventArgs())
+                Assert.True(spd.PDMenuAuthorisation.Available AndAlso spd.PDMenuAuthorisation.Text = "Авторизовать документ")
+                Run(spd, "PDContextMenu_ItemClicked", spd.PDContextMenu, New ToolStripItemClickedEventArgs(spd.PDMenuAuthorisation))
+                Assert.Equal(Color.Black, spd.GridPD.GetRowColor(i))
+            Next
+            Assert.Equal(Color.Black, spd.GridSPD.GetRowColor(0))
         Finally
             CloseMainWindow()
             gPathProtokol = protocols
