@@ -94,6 +94,8 @@ Public Class Jobs15_ClientExchangeTests
     ' it (PS_LOAD_SELNEZO), and each UK's change (U_PS_MOD, PS_MOD_LOAD_SELNEZO) is kept among that UK's changes, as its
     ' card lists them; each row of a PD or currency operations certificate (SPR_CONFIRM_LOAD_SELNEZO, SPR_VAL_OPR_LOAD_SELNEZO)
     ' is kept as the client's own PD or operation under the UK it names. A UK number the client does not hold is not taken.
+    ' What is received is stamped with its load date: blue («загруженные и неавторизованные») in the registers until it is
+    ' authorised, and found by the search's «Дата загрузки».
     <Fact>
     Public Sub ReceiveFromClient_ReadsTheClientsFile()
         Dim inn = "77" & New Random().Next(10000000, 99999999)
@@ -213,6 +215,19 @@ Public Class Jobs15_ClientExchangeTests
                 Assert.Equal(Color.Black, spd.GridPD.GetRowColor(i))
             Next
             Assert.Equal(Color.Black, spd.GridSPD.GetRowColor(0))
+            ' 1.3 Файл → Поиск документов, the client's PD by «Дата загрузки»: today the PD received, the day before none.
+            Using answers As New ModalAnswers()
+                Run(main, "mnuFind_Click")
+                Dim search = FFrmSearch
+                search.tabGlobalSearch.SelectedTab = search.tabPD
+                search.cmbResidents.SelectedValue = client
+                For Each day In {Today, Today.AddDays(-1)}
+                    search.tbPD_D_LOAD.Text = day.ToString("dd.MM.yyyy")
+                    search.btnFindPD.PerformClick()
+                    Assert.Equal(If(day = Today, {"10702010/010124/0000001", "10702010/010124/0000003"}, New String() {}), search.GridPD.Rows.Cast(Of DataGridViewRow).Select(Function(r) Convert.ToString(r.Cells("N_GTD").Value)).ToArray())
+                Next
+                search.Close()
+            End Using
         Finally
             CloseMainWindow()
             gPathProtokol = protocols
@@ -246,28 +261,6 @@ Public Class Jobs15_ClientExchangeTests
             card.ShowDialog()
         End Using
         Assert.Equal({"10702010/010124/0000001", "10702010/010124/0000003"}, listed)
-        ' 1.3 Файл → Поиск документов, the client's PD by «Дата загрузки»: today the PD received, the day before none.
-        Dim byLoad As New List(Of String())
-        main = MainWindow()
-        Try
-            ShowMain(main)
-            Using answers As New ModalAnswers()
-                Run(main, "mnuFind_Click")
-                Dim search = FFrmSearch
-                search.tabGlobalSearch.SelectedTab = search.tabPD
-                search.cmbResidents.SelectedValue = client
-                For Each day In {Today, Today.AddDays(-1)}
-                    search.tbPD_D_LOAD.Text = day.ToString("dd.MM.yyyy")
-                    search.btnFindPD.PerformClick()
-                    byLoad.Add(search.GridPD.Rows.Cast(Of DataGridViewRow).Select(Function(r) Convert.ToString(r.Cells("N_GTD").Value)).ToArray())
-                Next
-                search.Close()
-            End Using
-        Finally
-            CloseMainWindow()
-        End Try
-        Assert.Equal({"10702010/010124/0000001", "10702010/010124/0000003"}, byLoad(0))
-        Assert.Empty(byLoad(1))
     End Sub
 
     ' 15.3 Обмен с ВК УВЭД → Что такое ВК УВЭД ?: the description beside the programme is handed to the system's
