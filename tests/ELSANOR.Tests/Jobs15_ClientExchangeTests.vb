@@ -121,28 +121,24 @@ Public Class Jobs15_ClientExchangeTests
         changes.Rows.Add(nContract, "1", "2024-03-15", "ДС-1", "1")
         changes.Rows.Add(nCredit, "1", "2024-03-18", "ДС-7", "1")
         ' The certificates as the window lists them (*_ALL: one row a certificate) and their rows (U_SPR_CONFIRM, U_SPR_VAL_OPR,
-        ' as DSetSELNEZO declares them): PD certificate 11 of two rows, 12 under the UK not held, 13 with no UK number, operations certificate 21.
-        For Each c In {"U_SPR_CONFIRM_ALL:SELECT_FLAG,PS_ID,SPR_ID,PS__N_PS,NPP_COUNT", "U_SPR_CONFIRM:SELECT_FLAG,PS_ID,SPR_ID,NPP,N_GTD,PS__N_PS",
-                       "U_SPR_VAL_OPR_ALL:SELECT_FLAG,SPR_ID,NPP_COUNT", "U_SPR_VAL_OPR:SELECT_FLAG,SPR_ID,NPP,N_UVED,KODOP,SUMP,PS__N_PS"}
+        ' as DSetSELNEZO declares them, the PD's D_DOC and the operation's D_SPR dates, which their authorisation reads): PD
+        ' certificate 11 of two rows, 12 under the UK not held, 13 with no UK number, operations certificate 21.
+        For Each c In {"U_SPR_CONFIRM_ALL:SELECT_FLAG,PS_ID,SPR_ID,PS__N_PS,NPP_COUNT", "U_SPR_CONFIRM:SELECT_FLAG,PS_ID,SPR_ID,NPP,N_GTD,PS__N_PS,D_DOC",
+                       "U_SPR_VAL_OPR_ALL:SELECT_FLAG,SPR_ID,NPP_COUNT", "U_SPR_VAL_OPR:SELECT_FLAG,SPR_ID,NPP,N_UVED,KODOP,SUMP,PS__N_PS,D_SPR"}
             Dim table = sent.Tables.Add(c.Split(":"c)(0))
             For Each col In c.Split(":"c)(1).Split(","c)
-                table.Columns.Add(col, If(col = "SELECT_FLAG", GetType(Boolean), If(col = "SUMP", GetType(Decimal), GetType(String))))
+                table.Columns.Add(col, If(col = "SELECT_FLAG", GetType(Boolean), If(col = "SUMP", GetType(Decimal), If(col.StartsWith("D_"), GetType(Date), GetType(String)))))
             Next
         Next
         sent.Tables("U_SPR_CONFIRM_ALL").Rows.Add(False, "201", "11", nContract, "2")
         sent.Tables("U_SPR_CONFIRM_ALL").Rows.Add(False, "203", "12", "26129999/1481/0000/2/1", "1")
         sent.Tables("U_SPR_CONFIRM_ALL").Rows.Add(False, "", "13", "", "1")
-        sent.Tables("U_SPR_CONFIRM").Rows.Add(False, "201", "11", "1", "10702010/010124/0000001", nContract)
-        sent.Tables("U_SPR_CONFIRM").Rows.Add(False, "201", "11", "2", "10702010/010124/0000003", nContract)
-        sent.Tables("U_SPR_CONFIRM").Rows.Add(False, "203", "12", "1", "10702010/010124/0000002", "26129999/1481/0000/2/1")
-        sent.Tables("U_SPR_CONFIRM").Rows.Add(False, "", "13", "1", "10702010/010124/0000004", "")
-        ' Each PD's date (D_DOC, a date as DSetSELNEZO declares it), by which its authorisation names it.
-        sent.Tables("U_SPR_CONFIRM").Columns.Add("D_DOC", GetType(Date))
-        For Each row As DataRow In sent.Tables("U_SPR_CONFIRM").Rows : row("D_DOC") = #1/10/2024# : Next
+        sent.Tables("U_SPR_CONFIRM").Rows.Add(False, "201", "11", "1", "10702010/010124/0000001", nContract, #1/10/2024#)
+        sent.Tables("U_SPR_CONFIRM").Rows.Add(False, "201", "11", "2", "10702010/010124/0000003", nContract, #1/10/2024#)
+        sent.Tables("U_SPR_CONFIRM").Rows.Add(False, "203", "12", "1", "10702010/010124/0000002", "26129999/1481/0000/2/1", #1/10/2024#)
+        sent.Tables("U_SPR_CONFIRM").Rows.Add(False, "", "13", "1", "10702010/010124/0000004", "", #1/10/2024#)
         sent.Tables("U_SPR_VAL_OPR_ALL").Rows.Add(False, "21", "1")
-        sent.Tables("U_SPR_VAL_OPR").Rows.Add(False, "21", "1", "5", "10100", 150.5D, nCredit)
-        ' Its date, a date as DSetSELNEZO declares it (the register's authorisation reads it).
-        sent.Tables("U_SPR_VAL_OPR").Columns.Add("D_SPR", GetType(Date)).Table.Rows(0)("D_SPR") = New Date(2024, 3, 20)
+        sent.Tables("U_SPR_VAL_OPR").Rows.Add(False, "21", "1", "5", "10100", 150.5D, nCredit, #3/20/2024#)
         sent.WriteXml(xml)
         sent.WriteXmlSchema(xml & ".s")
         Dim counts As String = Nothing, name As String = Nothing, canLoad As Boolean, protocol As String = Nothing, operations As String() = Nothing, certificates As String() = Nothing
