@@ -42,6 +42,8 @@ Public Class Jobs05_ContractsTests
             Assert.Equal(CStr(uk("N_PS")).Trim() & " | " & CDate(uk("D_PS")).ToString("dd.MM.yyyy") & " | " & Common.gBaseDate.ToString("dd.MM.yyyy"), shown(rows(c)))
             Assert.Equal(" |  | ", shown(rows(a)))
             Assert.Equal(" |  | ", shown(rows(b)))
+            ' Typed in their cards, none reads «загруженные и неавторизованные» (blue): К-1 with its UK black, the others green.
+            Assert.Equal({Color.Black, Color.Green, Color.Green}, {c, a, b}.Select(Function(x) frm.GridDogovor.GetRowColor(rows(x).Index)).ToArray())
         End Using
     End Sub
 

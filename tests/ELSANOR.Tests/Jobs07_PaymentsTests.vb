@@ -27,6 +27,8 @@ Public Class Jobs07_PaymentsTests
 
             Assert.Equal({first, second}, Listed(frm).OrderBy(Function(x) x).ToArray())
             Assert.Contains(MDI.CurrentID.OPL_ID, {first, second})
+            ' Typed in their card under no UK or contract, neither reads «загруженные и неавторизованные» (blue): both red.
+            Assert.Equal({Color.Red, Color.Red}, Enumerable.Range(0, 2).Select(Function(i) frm.GridOplata.GetRowColor(i)).ToArray())
         End Using
     End Sub
 
