@@ -371,6 +371,21 @@ Public Class Jobs14_FtsTests
                 Run(main, "MnuGTD_ARJ_JOURNAL_Click")
                 Assert.Contains(answers.Texts, Function(t) t.Contains("Изменения внесены в базу данных."))
             End Using
+            ' «Повторная отправка»: the archive kept, chosen in its list of the bank's archives, is offered to have its
+            ' receipts restored into the receipts folder.
+            Dim receipts = NewFolder("kvit_")
+            Using answers = New ModalAnswers().Answer(Of FrmGTD_ARJ_JOURNAL)(
+                Sub(f)
+                    f.GridDoc.CurrentCell = f.GridDoc.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("FILE_ID").Value) = kept).Cells("ARJFILENAME")
+                    f.btnSecondSend.PerformClick()
+                End Sub).Answer(Of FrmGTD_ARJ_SECOND_SEND)(
+                Sub(f)
+                    f.TbFilePathToKVIT.Text = receipts
+                    f.cmbFileName.SelectedIndex = f.cmbFileName.FindStringExact("KESDT_1000_0000_20240105_" & tag & ".arj")
+                End Sub)
+                Run(main, "MnuGTD_ARJ_JOURNAL_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Вы действительно хотите выгрузить из базы данных квитанции в каталог: " & receipts))
+            End Using
         Finally
             CloseMainWindow()
         End Try
@@ -392,7 +407,7 @@ Public Class Jobs14_FtsTests
         Dim id = Insert(db.ConnectionString(), "STAT_ARJ_BANK_INSERT", "@STAT_ARJ_BANK_ID", "@ARJFILENAME", arj & ".arj", "@NUM_F", 1, "@DATE_F", Date.Today, "@STATUS_CHECK", 0)
         Dim notice = "UV" & arj & ".xml"
         File.WriteAllText(Path.Combine(uvDir, notice), "Архивный файл " & arj & ".arj" & vbCrLf & "Результат: принят" & vbCrLf, Text.Encoding.GetEncoding(1251))
-        Dim shown As String = Nothing
+        Dim shown As String = Nothing, receipts = NewFolder("kvit_")
         Dim main = MainWindow()
         Dim kept = Common.gPathFromFTS_347PP_UVED
         Common.gPathFromFTS_347PP_UVED = uvDir
@@ -404,10 +419,19 @@ Public Class Jobs14_FtsTests
                 End Sub).Answer(Of FrmSTAT_ARJ_JOURNAL)(
                 Sub(f)
                     shown = CStr(f.GridDoc.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("FILE_ID").Value) = id).Cells("PR_KVITOK").FormattedValue)
+                    ' «Повторная отправка»: the archive, chosen in its list of the bank's archives, is offered to have its receipts
+                    ' restored into the receipts folder.
+                    f.GridDoc.CurrentCell = f.GridDoc.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("FILE_ID").Value) = id).Cells("ARJFILENAME")
+                    f.btnSecondSend.PerformClick()
+                End Sub).Answer(Of FrmSTAT_ARJ_SECOND_SEND)(
+                Sub(f)
+                    f.TbFilePathToKVIT.Text = receipts
+                    f.cmbFileName.SelectedIndex = f.cmbFileName.FindStringExact(arj & ".arj")
                 End Sub)
                 Run(main, "MnuFrmSTAT_ARJ_KVITOK_Click")
                 Assert.Contains(answers.Texts, Function(t) t.Contains("Приём уведомлений осуществлён успешно."))
                 Run(main, "MnuSTAT_ARJ_JOURNAL_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Вы действительно хотите выгрузить из базы данных квитанции в каталог: " & receipts))
             End Using
         Finally
             CloseMainWindow()
