@@ -3064,8 +3064,9 @@ Public Class SqlStore
                 ' A violation's norm, by its type (TYPES_VIOLATIONS).
                 If r.ContainsKey("VIOLATION_TYPE") AndAlso Not r.ContainsKey(column) Then Return Lookup("TYPES_VIOLATIONS", "VIOLATION_TYPE", Cell(r, "VIOLATION_TYPE"), If(column.ToUpperInvariant() = "NPA", "NAME_REGULATORY_ACT", column))
             Case "SPR_CONFIRM_PD_ID"
-                ' A statistical form's PD (STAT_SELECT_FOR_REPORT): the PD that keeps the form's STAT_ID.
+                ' A statistical form's PD (STAT_SELECT_FOR_REPORT): the PD that keeps the form's STAT_ID; a DT's (GTD_SELECT_FOR_REPORT) so its GTD_ID.
                 If r.ContainsKey("STAT_ID") Then Return Lookup("SPR_CONFIRM", "STAT_ID", Cell(r, "STAT_ID"), "PD_ID")
+                If r.ContainsKey("GTD_ID") Then Return Lookup("SPR_CONFIRM", "GTD_ID", Cell(r, "GTD_ID"), "PD_ID")
             Case "SPR_PS_ID"
                 ' A violation's UK, which the violation card keeps as PS_ID.
                 If r.ContainsKey("VIOLATION_ID") Then Return Cell(r, "PS_ID")

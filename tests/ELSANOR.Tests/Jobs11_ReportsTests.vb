@@ -515,13 +515,38 @@ Public Class Jobs11_ReportsTests
     End Sub
 
     ' 11.30 Electronic messages with DT received from FTS: the bank's DT fill the list, which goes to Excel with the DT's
-    ' UK number.
+    ' UK number; «Перейти к просмотру ПД» opens the PD the DT made.
     <Fact>
     Public Sub DTFromFTS_ListsTheDeclarations()
         Dim client = SavedClient("ООО «ФТС»")
-        ' The UK the DT names (N_PC), as the UK card saves it: the DT is the client's.
-        Insert("UK_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@NAMEB_OFORM", "АО «Банк»", "@D_PS", #5/1/2024#, "@N_PS", "24050555/1000/0000/1/1")
+        ' The UK the DT names (N_PC), on the client's contract, as their cards save them: the DT is the client's.
+        Dim contract = Saved("DOGOVOR_INSERT", "@RESIDENT_ID", client, "@VID_KONTR", "1", "@PARTNER_ID", Partner(client, "Supplier GmbH"), "@N_KONTR", "IMP-55",
+                             "@D_KONTR", #1/10/2024#, "@KVALK", "840", "@SUMK", 5000D, "@D_END", #12/31/2025#, "@UID", BCCAS.Current.User.UID,
+                             "@DOG_ID_ORIGINAL", 0, "@DOG_ID", 0, "@DOG_NPP", 0, "@RC", 0)
+        Dim uk = Insert("UK_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@NAMEB_OFORM", "АО «Банк»", "@D_PS", #5/1/2024#, "@N_PS", "24050555/1000/0000/1/1",
+                        "@DOG_ID", contract("DOG_ID"), "@DOG_NPP", contract("DOG_NPP"))
         Saved("GTD_INSERT", "@GTD_ID", "2", "@ND", "10702010/050524/0000555", "@N_PC", "24050555/1000/0000/1/1", "@UID", BCCAS.Current.User.UID, "@RESIDENT_ID", 0, "@PS_ID", 0, "@RC", 0)
+        ' The PD as the FTS loader (FrmGTD_ES, SPR_CONFIRM_INSERT_FROM_GTD) makes it from the DT for its UK.
+        Insert("SPR_CONFIRM_INSERT_FROM_GTD", "@PD_ID", "@RESIDENT_ID", client, "@PS_ID", uk, "@GTD_ID", "2", "@ND", "10702010/050524/0000555", "@N_PC", "24050555/1000/0000/1/1",
+               "@G011", "ИМ", "@G0121", "40", "@G221", "USD", "@G222", 1000D, "@UID", BCCAS.Current.User.UID, "@PD_VBK_ID", 0, "@PD_NEW_ID", 0)
+        Dim canShow As Boolean, shown As String = Nothing
+        Dim main = Jobs.MainWindow()
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmPDD)(
+                Sub(d) shown = String.Join(" ", d.tbN_GTD.Text, d.tbD_DOC.Text, d.cmbVALP.Text, d.tbSUMP.Text)).Answer(Of FrmDT_LOAD_REPORT)(
+                Sub(f)
+                    f.btnPrint.PerformClick()
+                    f.gridDT.CurrentCell = f.gridDT.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ND").FormattedValue) = "10702010/050524/0000555").Cells("ND")
+                    canShow = f.btnShowPD.Enabled
+                    f.btnShowPD.PerformClick()
+                End Sub)
+                Jobs.Run(main, "mnuDT_REPORTfromFTSMnu_Click")
+            End Using
+        Finally
+            CloseMainWindow()
+        End Try
+        Assert.True(canShow)
+        Assert.Equal("10702010/050524/0000555 05.05.2024 840 1000", shown)
         Dim before = Directory.GetFiles(Path.GetTempPath(), "Книга*.xlsx").ToList()
         Dim form As New FrmDT_LOAD_REPORT()
         Run(form, Sub()
