@@ -495,7 +495,7 @@ Private Sub Set_Find_Replace_StuctArray(ByVal intRowIndex As Integer)
 
     ' Only this final 30-element array (indices 0 to 29) is used. The earlier allocations are
     ' replaced.
-    aStructReplWord = New [GLOBAL].StructReplWord(29) {}
+    aStructReplWord = New [GLOBAL].StructReplWord(30) {}
 
     ' Each FindString must match the template text exactly, including brackets and letters such as
     ' "ё" in "[номер счёта]".

@@ -686,9 +686,59 @@ Namespace WordAutomation
             Me.Element = element
         End Sub
 
+        ' The row's text: each cell's with its end-of-cell mark, then the end-of-row mark (vbCr & Chr(7)).
+        Public ReadOnly Property Range As RowRange
+            Get
+                Return New RowRange(Element)
+            End Get
+        End Property
+
+        Public ReadOnly Property Cells As Cells
+            Get
+                Return New Cells(Element)
+            End Get
+        End Property
+
         Public Sub Delete()
             Element.Remove()
         End Sub
+    End Class
+
+    ' The cells of a table row.
+    Public Class Cells
+        Private ReadOnly m_row As W.TableRow
+
+        Friend Sub New(ByVal row As W.TableRow)
+            m_row = row
+        End Sub
+
+        Default Public ReadOnly Property Item(ByVal Index As Integer) As Cell
+            Get
+                Dim cells As List(Of W.TableCell) = m_row.Elements(Of W.TableCell)().ToList()
+                If Index < 1 OrElse Index > cells.Count Then Throw New COMException("Запрошенный элемент семейства не существует.", &H800A16A1)
+                Return New Cell(cells(Index - 1))
+            End Get
+        End Property
+
+        Public ReadOnly Property Count As Integer
+            Get
+                Return m_row.Elements(Of W.TableCell)().Count()
+            End Get
+        End Property
+    End Class
+
+    Public Class RowRange
+        Private ReadOnly m_row As W.TableRow
+
+        Friend Sub New(ByVal row As W.TableRow)
+            m_row = row
+        End Sub
+
+        Public ReadOnly Property Text As String
+            Get
+                Return String.Concat(m_row.Elements(Of W.TableCell)().Select(Function(c) New CellRange(c).Text)) & vbCr & Chr(7)
+            End Get
+        End Property
     End Class
 
     Public Class Columns

@@ -246,6 +246,8 @@ Public Class SqlStore
             If fns AndAlso passed.ContainsKey("UID") Then passed("DKOR_FNS") = Now : passed("UID_FNS") = passed("UID")
             ' A header of the journals' «Детализация» (*_SELECT_BY_FILE_ID) gets its archive as @FILE: its FILE_ID.
             If name.EndsWith("_SELECT_BY_FILE_ID") AndAlso passed.ContainsKey("FILE") Then passed("FILE_ID") = passed("FILE")
+            ' A control date asked of a payment's date (@D_CHECK NULL with @D_REFER: VIOLATIONS_CALC_DATE_CHECK_117_1_3) is a payment's (Computed).
+            If verb = "" AndAlso passed.ContainsKey("D_CHECK") AndAlso TypeOf passed("D_CHECK") Is DBNull Then passed("D_CHECK") = Computed("D_CHECK", passed)
             ' PS_UK_CONVERT brings back to 138-И (@PRIZ_138 1) only a contract registered before 01.03.2018; a later one: return 30.
             If name = "PS_UK_CONVERT" AndAlso passed.ContainsKey("PRIZ_138") AndAlso Normal(passed("PRIZ_138")) = "1" AndAlso passed.ContainsKey("PS_ID") Then
                 Dim registered = Lookup("PS", "PS_ID", passed("PS_ID"), "D_PS")
@@ -558,7 +560,7 @@ Public Class SqlStore
 
     ''' <summary>A column the selecting procedures compute, not stored: the days left to D_END (KOL_DAY; a UK's, its contract's; 0 without
     ''' one), the user's mark PR_SELECT (1 for a UK marked for a report in TUNER_REPORTS) or MARK, SELECT_FLAG (False, none ticked), the sum of a PD or payment distributed (SUMK_RASP, onto
-    ''' refunds SUMK_RASP_VOZV, both SUMK_RASP_ALL) and left (SUMK_OSTATOK), whether a contract is free for a new UK (PR_READY_SELECT) and its last addendum (PR_LAST), a foreign account's last FNS query (ES_D_CREATE, FNS_REPLY_TYPE), a row's maker's name (UID_NAME), a notice journal's row its actions and payment, an FNS receipt's its changer's name (UID_FNS_NAME); any other as Joined answers it.</summary>
+    ''' refunds SUMK_RASP_VOZV, both SUMK_RASP_ALL) and left (SUMK_OSTATOK), whether a contract is free for a new UK (PR_READY_SELECT) and its last addendum (PR_LAST), a foreign account's last FNS query (ES_D_CREATE, FNS_REPLY_TYPE), a row's maker's name (UID_NAME), a notice journal's row its actions and payment, a payment notice's control date (D_CHECK, ADD_WORK_DAYS), an FNS receipt's its changer's name (UID_FNS_NAME); any other as Joined answers it.</summary>
     Private Function Computed(column As String, r As Dictionary(Of String, Object)) As Object
         Select Case column.ToUpperInvariant()
             Case "SUMK_RASP", "SUMK_RASP_PD"
@@ -579,6 +581,11 @@ Public Class SqlStore
                 If Not TypeOf d Is Date Then Return DBNull.Value
                 Dim found = AddWorkDays(New Date(DirectCast(d, Date).Year, DirectCast(d, Date).Month, 1).AddMonths(1).AddDays(-1), 34)
                 Return If(column.ToUpperInvariant() = "DAYS_BEFORE", CObj(CInt((found - Today).TotalDays)), found)
+            Case "D_CHECK", "ADD_WORK_DAYS"
+                ' A notice's control date of a payment, «[дата платежа + 15 рабочих дней]» (ADD_WORK_DAYS where the notice
+                ' answers both): its D_REFER and 15 working days.
+                Dim d = Cell(r, "D_REFER")
+                Return If(TypeOf d Is DBNull, DBNull.Value, CObj(AddWorkDays(TdsType.ToDate(d).Date, 15)))
             Case "PR_SELECT"
                 ' A UK the user marked for a report (its PS_ID kept in TUNER_REPORTS), 0 for the others.
                 Dim marks As Table = Nothing
@@ -630,7 +637,8 @@ Public Class SqlStore
     End Function
 
     ''' <summary>A row matches when every passed parameter that is a column of the table has its value (NULL, '', an id
-    ''' of 0 and a contract's version DOG_NPP 0 match all; a list "*A*# *B*" any of its codes). @UID names the user who asks (one user signs in here), not a filter.
+    ''' of 0 and a contract's version DOG_NPP 0 match all; a list "*A*# *B*" any of its codes). @UID names the user who asks (one user signs in here), not a filter; nor is @PR_REZ
+    ''' sent with @PR_NOTREZ (the letter windows' flag «residents included», not the client's PR_REZ R/N).
     ''' A row kept under a UK without a contract of its own (a PD of the 181-И card: PS_ID, DOG_ID NULL) is on its UK's
     ''' contract: it matches @DOG_ID (and -1, no contract) by the UK's DOG_ID, @DOG_NPP by the UK's DOG_NPP, also where its
     ''' table keeps no DOG_ID column (an e-copy the e-copy card typed under a UK: PS_ID only). A row kept by its document's
@@ -638,7 +646,7 @@ Public Class SqlStore
     ''' is on its document's UK and contract: it matches @PS_ID, @DOG_ID, @DOG_NPP as the document answers them.</summary>
     Private Function Matches(r As Dictionary(Of String, Object), passed As Dictionary(Of String, Object), t As Table) As Boolean
         For Each kv In passed
-            If kv.Key.Equals("UID", StringComparison.OrdinalIgnoreCase) Then Continue For
+            If kv.Key.Equals("UID", StringComparison.OrdinalIgnoreCase) OrElse kv.Key.Equals("PR_REZ", StringComparison.OrdinalIgnoreCase) AndAlso passed.ContainsKey("PR_NOTREZ") Then Continue For
             If TypeOf kv.Value Is DBNull OrElse kv.Value Is Nothing OrElse TdsType.ToText(kv.Value) = "" Then Continue For
             ' The net number 000 is the operator who sees every client's records.
             If kv.Key.Equals("NSET", StringComparison.OrdinalIgnoreCase) AndAlso TdsType.ToText(kv.Value).Trim() = "000" Then Continue For

@@ -1,0 +1,136 @@
+' Group 12 of notes/jobs.md: the letters and notices (12.10-12.22), behind the licence option UVED_RUB_VAL. The option
+' stays closed (Jobs12_ToDoTests: each item warns); these tests begin behind it, in the window the menu handler opens
+' after its check (FrmMainNew.4.vb), with two clients and their records typed as their editors send them.
+Imports System.IO
+Imports DocumentFormat.OpenXml.Packaging
+
+<Collection("Database")>
+Public Class Jobs12_LettersTests
+    Private ReadOnly db As DatabaseFixture
+
+    Public Sub New(db As DatabaseFixture)
+        Me.db = db
+    End Sub
+
+    ''' <summary>Two clients as their card saves them, each with a payment of 04.12.2026 as the payment card saves it.</summary>
+    Private Sub ClientsWithPayments(name As String, valp As String)
+        For Each client In {name, name & " 2"}
+            Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", SavedClient(db.ConnectionString(), client), "@NPP", 1, "@DIRECTION", 1,
+                   "@KODOP", "10100", "@VALP", valp, "@SUMP", 1500D, "@D_REFER", #12/4/2026#, "@N_REFER", "REF-" & client.Length, "@N_PLAT", "77", "@PRIZ_138", "2")
+        Next
+    End Sub
+
+    ''' <summary>Two clients as their card saves them, each with a contract ending at dEnd (with its counterparty) and a UK on
+    ''' it, as the contract and UK cards save them.</summary>
+    Private Sub ClientsWithUks(name As String, dEnd As Date)
+        For Each client In {name, name & " 2"}
+            Dim id = SavedClient(db.ConnectionString(), client)
+            Dim partner = Insert(db.ConnectionString(), "IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", id, "@NAMEP", "Partner GmbH", "@KODS", "276", "@TYPE", "1")
+            Dim contract = Rows(db.ConnectionString(), "DOGOVOR_INSERT", "@RESIDENT_ID", id, "@VID_KONTR", "1", "@PARTNER_ID", partner, "@N_KONTR", "К-" & client.Length,
+                                "@D_KONTR", #3/2/2026#, "@KVALK", "840", "@SUMK", 1000D, "@D_END", dEnd, "@UID", BCCAS.Current.User.UID,
+                                "@DOG_ID_ORIGINAL", 0, "@DOG_ID", 0, "@DOG_NPP", 0, "@RC", 0).Rows(0)
+            Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", id, "@NAMEB_OFORM", "АО «Банк»", "@D_PS", #3/10/2026#, "@N_PS", "2603" & client.Length.ToString("0000") & "/1481/0000/1/1",
+                   "@NAMER", client, "@DOG_ID", contract("DOG_ID"), "@DOG_NPP", contract("DOG_NPP"))
+        Next
+    End Sub
+
+    ''' <summary>Opens the letter window T as its menu handler does past the licence check, chooses the client, «Выбрать»
+    ''' (after setUp), chooses every row and «Сформировать» into a new letters folder (Word), answering its questions «Да».
+    ''' Answers the messages shown and the text of each letter written, its paragraphs (and table cells) joined by «|».</summary>
+    Private Function MakeLetters(Of T As {Form, New})(client As String, Optional setUp As Action(Of T) = Nothing) As (Texts As List(Of String), Letters As String())
+        Dim folder = Path.Combine(Path.GetTempPath(), "letters_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Path.Combine(folder, "temp"))
+        Dim keptTemp = gPathTemp
+        gPathTemp = Path.Combine(folder, "temp")
+        Using answers = New ModalAnswers With {.Yes = True}
+            answers.Answer(Of T)(
+                Sub(f)
+                    Dim find = Function(name As String) f.Controls.Find(name, True).Single()
+                    Jobs12_ToDoTests.PickResident(DirectCast(find("cmbResidents"), ComboBox), client)
+                    If setUp IsNot Nothing Then setUp(f)
+                    DirectCast(find("btnSelect"), Button).PerformClick()
+                    DirectCast(find("GridDoc"), BCCAS.Data.GridView).ChooseAllRows(True)
+                    DirectCast(find("chkboxToPrint"), CheckBox).Checked = False
+                    DirectCast(find("chkboxToFile"), CheckBox).Checked = True
+                    DirectCast(find("chkboxToLog"), CheckBox).Checked = False
+                    find("TxtFilePath").Text = folder
+                    find("TxtTemplatePath").Text = BCCAS.Configuration.StartupPath
+                    find("txtTELEFON").Text = "+7 495 000-00-00"
+                    DirectCast(find("btnMake"), Button).PerformClick()
+                End Sub)
+            Try
+                Dim frm As New T
+                frm.ShowDialog()
+            Finally
+                gPathTemp = keptTemp
+            End Try
+            Dim letters = Directory.GetFiles(folder, "*.DOC").OrderBy(Function(x) x).Select(
+                Function(file)
+                    Using doc = WordprocessingDocument.Open(file, False)
+                        Return String.Join("|", doc.MainDocumentPart.Document.Body.Descendants(Of DocumentFormat.OpenXml.Wordprocessing.Paragraph)().Select(Function(p) p.InnerText))
+                    End Using
+                End Function).ToArray()
+            Directory.Delete(folder, True)
+            Return (answers.Texts, letters)
+        End Using
+    End Function
+
+    ''' <summary>The one letter MakeLetters made for the chosen client (its name in the letter), with no error shown.</summary>
+    Private Function Letter(Of T As {Form, New})(client As String, Optional setUp As Action(Of T) = Nothing) As String
+        Dim made = MakeLetters(client, setUp)
+        Assert.DoesNotContain(made.Texts, Function(x) x.Contains("Ошибка"))
+        Assert.Contains("|Полное наименование клиента: " & client & "|", Assert.Single(made.Letters))
+        Return made.Letters(0)
+    End Function
+
+    ' 12.10, 12.11 Уведомления о поступлении валюты РФ, single and summary: the windows list the clients (the client types
+    ' B and P of their type flags are in the database) and make the chosen client's notice of its payment: its date + 15
+    ' working days (D_CHECK, ADD_WORK_DAYS) 25.12.2026.
+    <Fact>
+    Public Sub RoublesNotices_MakeTheChosenClientsNotice()
+        ClientsWithPayments("ООО «Рубль»", "643")
+        Assert.Contains("|Дата платежа: 04.12.2026|Номер референса: REF-13|", Letter(Of FrmUVED_RUB)("ООО «Рубль» 2"))
+        Assert.Contains("|04.12.2026||25.12.2026|25.12.2026|77|", Letter(Of FrmUVED_ALL_RUB)("ООО «Рубль» 2"))
+    End Sub
+
+    ' 12.12, 12.13 Уведомления о поступлении иностранной валюты, single and summary: the payment's date + 15 working days
+    ' (VIOLATIONS_CALC_DATE_CHECK_117_1_3, D_CHECK) 25.12.2026; the single notice fills its last tag, the phone.
+    <Fact>
+    Public Sub CurrencyNotices_GiveTheControlDateAndPhone()
+        ClientsWithPayments("ООО «Валюта»", "840")
+        Dim notice = Letter(Of FrmUVED_VAL)("ООО «Валюта» 2")
+        Assert.Contains("|Дата платежа + 15 рабочих дней: 25.12.2026|", notice)
+        Assert.EndsWith("|Контактный телефон: +7 495 000-00-00", notice)
+        Assert.Contains("|04.12.2026|25.12.2026|", Letter(Of FrmUVED_ALL_VAL)("ООО «Валюта» 2"))
+    End Sub
+
+    ' 12.14, 12.16 Письма с сальдо по УК, с информацией об истекших УК: the Word table's line of tags (found by the row's
+    ' text) is filled with the client's UK.
+    <Fact>
+    Public Sub UkLetters_FillTheirTableWithTheClientsUk()
+        ClientsWithUks("ООО «Сальдо»", #10/31/2026#)
+        Assert.Contains("|26030014/1481/0000/1/1|К-14|02.03.2026|840|", Letter(Of FrmUVED_SALDO)("ООО «Сальдо» 2"))
+        Assert.Contains("|26030014/1481/0000/1/1|10.03.2026|К-14|02.03.2026|840|", Letter(Of FrmUVED_ALL_ENDPS)("ООО «Сальдо» 2"))
+    End Sub
+
+    ' 12.17 Уведомления о выявленных нарушениях: the chosen client's violation of the period chosen fills the table; 12.18
+    ' Уведомления об отсутствии нарушений lists the clients (its flag «residents included» @PR_REZ filters none) and makes
+    ' the chosen one's notice.
+    <Fact>
+    Public Sub ViolationNotices_MakeTheChosenClientsNotice()
+        For Each client In {"ООО «Нарушитель»", "ООО «Нарушитель» 2"}
+            ' The violation as its card (Frm4498U_ADD) saves it.
+            Rows(db.ConnectionString(), "VIOLATIONS_INSERT", "@UID", BCCAS.Current.User.UID, "@YEAR", "2026", "@MONTH", "12", "@DECADE", 1,
+                 "@RESIDENT_ID", SavedClient(db.ConnectionString(), client), "@DATE_VIOLATION", #12/4/2026#, "@KOD_VAL", "840", "@SUM_VIOLATION", 250D,
+                 "@VIOLATION_TYPE", 1, "@VIOLATION_ID", 0, "@VIOLATION_NPP", 0, "@N_KONTR", "К-" & client.Length, "@D_KONTR", #3/2/2026#, "@RC", 0)
+        Next
+        Dim period = Sub(f As FrmUVED_VIOLATIONS)
+                         f.cmbYear.Text = "2026"
+                         f.cmbMonth.SelectedIndex = 11
+                         f.cmbDecade.SelectedIndex = 0
+                     End Sub
+        Assert.Contains("|04.12.2026|840|250,00|", Letter("ООО «Нарушитель» 2", period))
+        Assert.Contains("|Месяц отчетного периода: Декабрь|Год отчетного периода: 2026|", Letter(Of FrmUVED_NO_VIOLATIONS)("ООО «Нарушитель»"))
+    End Sub
+
+End Class
