@@ -493,7 +493,7 @@ Private Sub Set_Find_Replace_StuctArray(ByVal intRowIndex As Integer)
 
     aStructReplWord = New [GLOBAL].StructReplWord(0) {}
 
-    ' Only this final 30-element array (indices 0 to 29) is used. The earlier allocations are
+    ' Only this final 31-element array (indices 0 to 29 filled, 30 left empty) is used. The earlier allocations are
     ' replaced.
     aStructReplWord = New [GLOBAL].StructReplWord(30) {}
 

@@ -560,7 +560,7 @@ Public Class SqlStore
 
     ''' <summary>A column the selecting procedures compute, not stored: the days left to D_END (KOL_DAY; a UK's, its contract's; 0 without
     ''' one), the user's mark PR_SELECT (1 for a UK marked for a report in TUNER_REPORTS) or MARK, SELECT_FLAG (False, none ticked), the sum of a PD or payment distributed (SUMK_RASP, onto
-    ''' refunds SUMK_RASP_VOZV, both SUMK_RASP_ALL) and left (SUMK_OSTATOK), whether a contract is free for a new UK (PR_READY_SELECT) and its last addendum (PR_LAST), a foreign account's last FNS query (ES_D_CREATE, FNS_REPLY_TYPE), a row's maker's name (UID_NAME), a notice journal's row its actions and payment, a payment notice's control date (D_CHECK, ADD_WORK_DAYS), an FNS receipt's its changer's name (UID_FNS_NAME); any other as Joined answers it.</summary>
+    ''' refunds SUMK_RASP_VOZV, both SUMK_RASP_ALL) and left (SUMK_OSTATOK), whether a contract is free for a new UK (PR_READY_SELECT) and its last addendum (PR_LAST), a foreign account's last FNS query (ES_D_CREATE, FNS_REPLY_TYPE), a row's maker's name (UID_NAME), a notice journal's row its actions and payment, a payment notice's control date (D_CHECK, ADD_WORK_DAYS, D_15_NEXT_MONTH), an FNS receipt's its changer's name (UID_FNS_NAME); any other as Joined answers it.</summary>
     Private Function Computed(column As String, r As Dictionary(Of String, Object)) As Object
         Select Case column.ToUpperInvariant()
             Case "SUMK_RASP", "SUMK_RASP_PD"
@@ -581,11 +581,14 @@ Public Class SqlStore
                 If Not TypeOf d Is Date Then Return DBNull.Value
                 Dim found = AddWorkDays(New Date(DirectCast(d, Date).Year, DirectCast(d, Date).Month, 1).AddMonths(1).AddDays(-1), 34)
                 Return If(column.ToUpperInvariant() = "DAYS_BEFORE", CObj(CInt((found - Today).TotalDays)), found)
-            Case "D_CHECK", "ADD_WORK_DAYS"
+            Case "D_CHECK", "ADD_WORK_DAYS", "D_15_NEXT_MONTH"
                 ' A notice's control date of a payment, «[дата платежа + 15 рабочих дней]» (ADD_WORK_DAYS where the notice
-                ' answers both): its D_REFER and 15 working days.
+                ' answers both): its D_REFER and 15 working days; D_15_NEXT_MONTH «[дата = 15 день, следующий за месяцем
+                ' совершения платежа]», the D_CHECK of the roubles' summary notice.
                 Dim d = Cell(r, "D_REFER")
-                Return If(TypeOf d Is DBNull, DBNull.Value, CObj(AddWorkDays(TdsType.ToDate(d).Date, 15)))
+                If TypeOf d Is DBNull Then Return DBNull.Value
+                If column.ToUpperInvariant() = "D_15_NEXT_MONTH" Then Return New Date(TdsType.ToDate(d).Year, TdsType.ToDate(d).Month, 15).AddMonths(1)
+                Return AddWorkDays(TdsType.ToDate(d).Date, 15)
             Case "PR_SELECT"
                 ' A UK the user marked for a report (its PS_ID kept in TUNER_REPORTS), 0 for the others.
                 Dim marks As Table = Nothing

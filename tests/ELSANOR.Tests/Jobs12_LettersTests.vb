@@ -84,13 +84,13 @@ Public Class Jobs12_LettersTests
     End Function
 
     ' 12.10, 12.11 Уведомления о поступлении валюты РФ, single and summary: the windows list the clients (the client types
-    ' B and P of their type flags are in the database) and make the chosen client's notice of its payment: its date + 15
-    ' working days (D_CHECK, ADD_WORK_DAYS) 25.12.2026.
+    ' B and P of their type flags are in the database) and make the chosen client's notice of its payment: the 15th of the
+    ' next month (the summary's D_CHECK) 15.01.2027 and its date + 15 working days (ADD_WORK_DAYS) 25.12.2026.
     <Fact>
     Public Sub RoublesNotices_MakeTheChosenClientsNotice()
         ClientsWithPayments("ООО «Рубль»", "643")
         Assert.Contains("|Дата платежа: 04.12.2026|Номер референса: REF-13|", Letter(Of FrmUVED_RUB)("ООО «Рубль» 2"))
-        Assert.Contains("|04.12.2026||25.12.2026|25.12.2026|77|", Letter(Of FrmUVED_ALL_RUB)("ООО «Рубль» 2"))
+        Assert.Contains("|04.12.2026||15.01.2027|25.12.2026|77|", Letter(Of FrmUVED_ALL_RUB)("ООО «Рубль» 2"))
     End Sub
 
     ' 12.12, 12.13 Уведомления о поступлении иностранной валюты, single and summary: the payment's date + 15 working days
