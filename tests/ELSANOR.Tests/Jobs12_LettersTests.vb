@@ -83,6 +83,23 @@ Public Class Jobs12_LettersTests
         Return made.Letters(0)
     End Function
 
+    ''' <summary>The clients the letter window T lists in its «Клиент Банка» box (joined by «|»), opened as MakeLetters opens
+    ''' it (with a folder for temporary files), with no error shown.</summary>
+    Private Function Clients(Of T As {Form, New})() As String
+        Dim listed As String = Nothing, keptTemp = gPathTemp
+        gPathTemp = Path.GetTempPath()
+        Using answers = New ModalAnswers().Answer(Of T)(Sub(f) listed = String.Join("|", DirectCast(f.Controls.Find("cmbResidents", True).Single(), ComboBox).Items.Cast(Of Object)()))
+            Try
+                Dim frm As New T
+                frm.ShowDialog()
+            Finally
+                gPathTemp = keptTemp
+            End Try
+            Assert.DoesNotContain(answers.Texts, Function(x) x.Contains("Ошибка"))
+        End Using
+        Return listed
+    End Function
+
     ' 12.10, 12.11 Уведомления о поступлении валюты РФ, single and summary: the windows list the clients (the client types
     ' B and P of their type flags are in the database) and make the chosen client's notice of its payment: the 15th of the
     ' next month (the summary's D_CHECK) 15.01.2027 and its date + 15 working days (ADD_WORK_DAYS) 25.12.2026.
@@ -105,12 +122,36 @@ Public Class Jobs12_LettersTests
     End Sub
 
     ' 12.14, 12.16 Письма с сальдо по УК, с информацией об истекших УК: the Word table's line of tags (found by the row's
-    ' text) is filled with the client's UK.
+    ' text) is filled with the client's UK; 12.15 Письма с информацией об истекшем УК fills its tags with it; 12.21, 12.22
+    ' Уведомления о скором наступлении / о наступивших ожидаемых сроках give it in their table.
     <Fact>
     Public Sub UkLetters_FillTheirTableWithTheClientsUk()
         ClientsWithUks("ООО «Сальдо»", #10/31/2026#)
         Assert.Contains("|26030014/1481/0000/1/1|К-14|02.03.2026|840|", Letter(Of FrmUVED_SALDO)("ООО «Сальдо» 2"))
         Assert.Contains("|26030014/1481/0000/1/1|10.03.2026|К-14|02.03.2026|840|", Letter(Of FrmUVED_ALL_ENDPS)("ООО «Сальдо» 2"))
+        Assert.Contains("|Номер УК: 26030014/1481/0000/1/1|Дата УК: 10.03.2026|Номер контракта: К-14|", Letter(Of FrmUVED_ENDPS)("ООО «Сальдо» 2"))
+        Assert.Contains("|Предполагаемая сумма нарушения|26030014/1481/0000/1/1|", Letter(Of FrmUVED_ALL_173_19_1)("ООО «Сальдо» 2"))
+        Assert.Contains("|Сумма нарушения|26030014/1481/0000/1/1|", Letter(Of FrmUVED_ALL_173_19_1_SROK)("ООО «Сальдо» 2"))
+    End Sub
+
+    ' 12.19, 12.20 Уведомления о ДТ / о статистических формах, поступивших из ФТС России: with the clients' DT and forms
+    ' received as the FTS loaders (FrmGTD_ES, FrmSTAT_ES) store them, the windows open and list the clients.
+    <Fact>
+    Public Sub FtsNotices_ListTheClients()
+        ClientsWithUks("ООО «Таможня»", #10/31/2026#)
+        For Each client In {"ООО «Таможня»", "ООО «Таможня» 2"}
+            Dim nPc = "2603" & client.Length.ToString("0000") & "/1481/0000/1/1", nD = "10702010/101226/00000" & client.Length
+            Dim dt = Insert(db.ConnectionString(), "GTD_ARJ_FTS_DETAILS_INSERT", "@GTD_ARJ_FTS_DETAILS_ID", "@GTD_ID", "DT" & client.Length, "@N_ESDT", "1", "@D_ESDT", #12/10/2026#,
+                            "@NFILE_ESDT", "ESDT_" & client.Length, "@REZ_ESDT", "1", "@UID", BCCAS.Current.User.UID, "@N_PC", nPc, "@ND", nD, "@G221", "USD", "@G222", "1000", "@RC", 0)
+            Rows(db.ConnectionString(), "GTD_INSERT", "@GTD_ID", "DT" & client.Length, "@GTD_ARJ_FTS_DETAILS_ID", dt, "@ND", nD, "@N_PC", nPc, "@G011", "ИМ", "@G0121", "40",
+                 "@G221", "USD", "@G222", 1000D, "@GD1", #12/10/2026#, "@UID", BCCAS.Current.User.UID, "@RESIDENT_ID", 0, "@PS_ID", 0, "@RC", 0)
+            Dim form = Insert(db.ConnectionString(), "STAT_ARJ_FTS_DETAILS_INSERT", "@STAT_ARJ_FTS_DETAILS_ID", "@STAT_ID", "SF" & client.Length, "@N_ESSF", "1", "@D_ESSF", #12/10/2026#,
+                              "@NFILE_ESSF", "ESSF_" & client.Length, "@REZ_ESSF", "1", "@UID", BCCAS.Current.User.UID, "@REGNUM", "SF/" & client.Length, "@N_PC", nPc, "@RC", 0)
+            Rows(db.ConnectionString(), "STAT_INSERT", "@STAT_ID", "SF" & client.Length, "@STAT_ARJ_FTS_DETAILS_ID", form, "@UID", BCCAS.Current.User.UID, "@REGNUM", "SF/" & client.Length,
+                 "@N_PC", nPc, "@G07_KOD", "840", "@G07_STOIM", 500D, "@DATE_O", "10.12.2026", "@RESIDENT_ID", 0, "@PS_ID", 0, "@RC", 0)
+        Next
+        Assert.Contains("|ООО «Таможня» 2", Clients(Of FrmUVED_ALL_DT)())
+        Assert.Contains("|ООО «Таможня» 2", Clients(Of FrmUVED_ALL_STAT)())
     End Sub
 
     ' 12.17 Уведомления о выявленных нарушениях: the chosen client's violation of the period chosen fills the table; 12.18
