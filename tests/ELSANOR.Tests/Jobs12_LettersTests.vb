@@ -83,23 +83,6 @@ Public Class Jobs12_LettersTests
         Return made.Letters(0)
     End Function
 
-    ''' <summary>The clients the letter window T lists in its «Клиент Банка» box (joined by «|»), opened as MakeLetters opens
-    ''' it (with a folder for temporary files), with no error shown.</summary>
-    Private Function Clients(Of T As {Form, New})() As String
-        Dim listed As String = Nothing, keptTemp = gPathTemp
-        gPathTemp = Path.GetTempPath()
-        Using answers = New ModalAnswers().Answer(Of T)(Sub(f) listed = String.Join("|", DirectCast(f.Controls.Find("cmbResidents", True).Single(), ComboBox).Items.Cast(Of Object)()))
-            Try
-                Dim frm As New T
-                frm.ShowDialog()
-            Finally
-                gPathTemp = keptTemp
-            End Try
-            Assert.DoesNotContain(answers.Texts, Function(x) x.Contains("Ошибка"))
-        End Using
-        Return listed
-    End Function
-
     ' 12.10, 12.11 Уведомления о поступлении валюты РФ, single and summary: the windows list the clients (the client types
     ' B and P of their type flags are in the database) and make the chosen client's notice of its payment: the 15th of the
     ' next month (the summary's D_CHECK) 15.01.2027 and its date + 15 working days (ADD_WORK_DAYS) 25.12.2026.
@@ -135,9 +118,10 @@ Public Class Jobs12_LettersTests
     End Sub
 
     ' 12.19, 12.20 Уведомления о ДТ / о статистических формах, поступивших из ФТС России: with the clients' DT and forms
-    ' received as the FTS loaders (FrmGTD_ES, FrmSTAT_ES) store them, the windows open and list the clients.
+    ' received as the FTS loaders (FrmGTD_ES, FrmSTAT_ES) store them, the windows list the clients (by their DT / forms) and
+    ' make the chosen client's notice of its DT / form.
     <Fact>
-    Public Sub FtsNotices_ListTheClients()
+    Public Sub FtsNotices_MakeTheChosenClientsNotice()
         ClientsWithUks("ООО «Таможня»", #10/31/2026#)
         For Each client In {"ООО «Таможня»", "ООО «Таможня» 2"}
             Dim nPc = "2603" & client.Length.ToString("0000") & "/1481/0000/1/1", nD = "10702010/101226/00000" & client.Length
@@ -150,8 +134,8 @@ Public Class Jobs12_LettersTests
             Rows(db.ConnectionString(), "STAT_INSERT", "@STAT_ID", "SF" & client.Length, "@STAT_ARJ_FTS_DETAILS_ID", form, "@UID", BCCAS.Current.User.UID, "@REGNUM", "SF/" & client.Length,
                  "@N_PC", nPc, "@G07_KOD", "840", "@G07_STOIM", 500D, "@DATE_O", "10.12.2026", "@RESIDENT_ID", 0, "@PS_ID", 0, "@RC", 0)
         Next
-        Assert.Contains("|ООО «Таможня» 2", Clients(Of FrmUVED_ALL_DT)())
-        Assert.Contains("|ООО «Таможня» 2", Clients(Of FrmUVED_ALL_STAT)())
+        Assert.Contains("|10702010/101226/0000015|26030015/1481/0000/1/1|USD|1000|", Letter(Of FrmUVED_ALL_DT)("ООО «Таможня» 2"))
+        Assert.Contains("|SF/15|26030015/1481/0000/1/1|840|500|", Letter(Of FrmUVED_ALL_STAT)("ООО «Таможня» 2"))
     End Sub
 
     ' 12.17 Уведомления о выявленных нарушениях: the chosen client's violation of the period chosen fills the table; 12.18
