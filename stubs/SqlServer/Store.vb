@@ -358,8 +358,10 @@ Public Class SqlStore
                     selected = rows
                 Case "INSERT"
                     current = New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+                    ' (An electronic VBK's staging rows, XML_VBK*, keep its values as written, which the review forms check: a sum too.)
+                    Dim asWritten = tableName.StartsWith("XML_VBK") AndAlso Not tableName.StartsWith("XML_VBK_ZAPROS")
                     For Each kv In passed
-                        If Not IsStatus(kv.Key) Then current(kv.Key) = Typed(kv.Key, kv.Value)
+                        If Not IsStatus(kv.Key) Then current(kv.Key) = If(asWritten, kv.Value, Typed(kv.Key, kv.Value))
                     Next
                     ' A key of parts hands out its first part; led by the bank (a bank's month), the caller gives it whole.
                     If key IsNot Nothing AndAlso key.Contains("+") Then key = If(key.StartsWith("BANK_ID+"), Nothing, key.Split("+"c)(0))
@@ -510,8 +512,9 @@ Public Class SqlStore
                     Dim owners = selected.Select(Function(r) Normal(Cell(r, link(1)))).Where(Function(v) v <> ChrW(0)).ToList()
                     If tables.TryGetValue(link(0), lt) Then
                         ' (ID, the key of the list's rows in the program's grid, is the row's number in the set, as the database's list numbers it.)
+                        ' (A column given as NAME=COLUMN answers that column of the row.)
                         For Each r In lt.Rows.Where(Function(x) owners.Contains(Normal(Cell(x, link(1)))))
-                            rs.Rows.Add(cols.Select(Function(c) If(c.Equals("ID", StringComparison.OrdinalIgnoreCase), CObj(rs.Rows.Count + 1), Cell(r, c))).ToArray())
+                            rs.Rows.Add(cols.Select(Function(c) If(c.Equals("ID", StringComparison.OrdinalIgnoreCase), CObj(rs.Rows.Count + 1), Cell(r, If(info.Aliases.ContainsKey(c), info.Aliases(c), c)))).ToArray())
                         Next
                     End If
                 ElseIf selected IsNot Nothing AndAlso info.Table <> "" Then
@@ -1300,8 +1303,9 @@ Public Class SqlStore
 
     ''' <summary>XML_VBK_LOAD_VBK_CONTRACT_181_..., _CREDIT_..., _138_...: an electronic VBK (@XML_VBK, its file @FILENAME of
     ''' @FILESIZE) pre-loaded as a row of XML_VBK: its UK, bank, resident and last registration record (closing date and
-    ''' basis), of the act and kind the procedure's name says, loaded now; @XML_VBK_ID is the new row. A text that is no
-    ''' VBK is refused (return 1, the reason in @ERROR_MSG).</summary>
+    ''' basis), of the act and kind the procedure's name says, loaded now, and the lists of the sections its name lists
+    ''' (payments, documents, ...) in the tables the loader's own reader fills; @XML_VBK_ID is the new row. A text that is
+    ''' no VBK is refused (return 1, the reason in @ERROR_MSG).</summary>
     Private Function LoadVbk(name As String, args As List(Of SqlArg)) As CallResult
         Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
         Dim res As New CallResult()
@@ -1309,6 +1313,15 @@ Public Class SqlStore
         Dim text = Function(e As Xml.Linq.XElement, tag As String) If(e Is Nothing OrElse e.Element(tag) Is Nothing, "", e.Element(tag).Value.Trim())
         Dim contract = name.Contains("_CONTRACT_")
         Dim details As New List(Of Tuple(Of String, Dictionary(Of String, Object)))
+        Dim contractLists = {Tuple.Create("R1/Table1", "XML_VBK_IN_PART", "D101 D102 D103 PRIZ_AFFILIATED=F103"), Tuple.Create("R1/Table3", "XML_VBK_PS_PEREVOD", "D111 D112 D113 D114"),
+                             Tuple.Create("R1/Table4", "XML_VBK_PS_MOD", "D115 D116 D117 D118 TIP"), Tuple.Create("R1/Razdel9", "XML_VBK_PS_THIRD_PARTY", "NAME=D120 INN=D121 KODS=D122"),
+                             Tuple.Create("R2/Table6", "XML_VBK_OPLATA", "D201 D202 D203 F203 D204 F204 D205 D206 D207 D208 D209 D210 D211 D212 ZARUBEZH_SCHET_NAMEB=F212 ZARUBEZH_SCHET_SWIFT=F213 ZARUBEZH_SCHET_N_SCHET=F214 D213 D214 D298 REGN0 DATE FIXPL"),
+                             Tuple.Create("R3/Table7", "XML_VBK_SPR_CONFIRM", "D301 D302 D303 D304 F304 D305 D306 D307 D308 D309 D310 D311 D312 D398 PR_265FZ SUM1_265FZ SUM1_N_265FZ SUM2_265FZ SUM2_N_265FZ REGN0 DATE N_RAZDEL_VBK='1'"),
+                             Tuple.Create("R3/Table71", "XML_VBK_SPR_CONFIRM2", "D341 D342 D343 D344 D345 D346 D347 D348 D349 D350 D351 D352 D397 PR_265FZ SUM1_265FZ SUM1_N_265FZ SUM2_265FZ SUM2_N_265FZ REGN0 DATE N_RAZDEL_VBK='2'"),
+                             Tuple.Create("R4/Table8", "XML_VBK_PS_IV_I_VBK", "D402 D403 D404 D405 D406 D407 D408 D499 REGN0 DATE"), Tuple.Create("R4/Table9", "XML_VBK_PS_IV_II_VBK", "D422 D423 D424 D425 D426 D427 D428 D429 REGN0 DATE")}
+        Dim creditLists = {Tuple.Create("R1/Table1", "XML_VBK_IN_PART", "D101 D102 D103"), Tuple.Create("R1/Table3", "XML_VBK_TRANSH", "D113 D114 D115 D116 D117"),
+                           Tuple.Create("R1/Table8", "XML_VBK_GRAF_VOZVR", "D135 D136 D137 D138 D139 D140"), Tuple.Create("R1/Table9", "XML_VBK_ZAIM", "D142 D143 D144 D145")}
+        Dim lists = If(contract, contractLists, creditLists)
         Try
             Dim root = Xml.Linq.XDocument.Parse(TdsType.ToText(passed("XML_VBK"))).Root
             Dim header = root.Element("THEADER"), r1 = root.Element("TBODY").Element("R1")
@@ -1329,16 +1342,18 @@ Public Class SqlStore
             For Each tag In {"D104", "D105", "D106", "D107", "D108", "D109"}
                 row(tag) = text(r1.Element("Table2").Element("Rec"), tag)
             Next
-            ' A credit's own lists: tranches (table 3), repayment schedule (8), loans (9).
-            For Each list In {Tuple.Create("Table1", "XML_VBK_IN_PART", {"D101", "D102", "D103"})}.Concat(If(contract,
-                             {Tuple.Create("Table3", "XML_VBK_PS_PEREVOD", {"D111", "D112", "D113", "D114"}), Tuple.Create("Table4", "XML_VBK_PS_MOD", {"D115", "D116", "D117", "D118"})},
-                             {Tuple.Create("Table3", "XML_VBK_TRANSH", {"D113", "D114", "D115", "D116", "D117"}), Tuple.Create("Table8", "XML_VBK_GRAF_VOZVR", {"D135", "D136", "D137", "D138", "D139", "D140"}),
-                              Tuple.Create("Table9", "XML_VBK_ZAIM", {"D142", "D143", "D144", "D145"})}))
-                If r1.Element(list.Item1) Is Nothing Then Continue For
-                For Each rec In r1.Element(list.Item1).Elements("Rec")
+            ' The lists of each section the procedure's name lists (_R4_R3_R2_R1_), kept as the program's own reader sends them
+            ' row by row (FrmXmlDoc_PsLoad): COLUMN is the Rec's tag (else attribute) of that name, COLUMN=TAG another's,
+            ' COLUMN='text' that text. A credit's own lists: tranches (table 3), repayment schedule (8), loans (9).
+            For Each list In lists.Where(Function(l) name.Contains("_" & l.Item1.Split("/"c)(0) & "_"))
+                Dim path = list.Item1.Split("/"c)
+                If root.Element("TBODY").Element(path(0))?.Element(path(1)) Is Nothing Then Continue For
+                For Each rec In root.Element("TBODY").Element(path(0)).Element(path(1)).Elements("Rec")
                     Dim item As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
-                    For Each tag In list.Item3
-                        item(tag) = text(rec, tag)
+                    For Each spec In list.Item3.Split(" "c).Select(Function(c) c.Split("="c))
+                        Dim source = spec(spec.Length - 1)
+                        item(spec(0)) = If(source.StartsWith("'"), source.Trim("'"c),
+                                           If(rec.Element(source) Is Nothing, If(rec.Attribute(source.ToLowerInvariant())?.Value, ""), text(rec, source)))
                     Next
                     details.Add(Tuple.Create(list.Item2, item))
                 Next
@@ -1355,14 +1370,14 @@ Public Class SqlStore
         row("XML_VBK_ID") = NextId(t, "XML_VBK_ID")
         AddRow("XML_VBK", t, row)
         ' The lists of a VBK deleted before under the same number go with it.
-        For Each listName In {"XML_VBK_IN_PART", "XML_VBK_PS_PEREVOD", "XML_VBK_PS_MOD", "XML_VBK_TRANSH", "XML_VBK_GRAF_VOZVR", "XML_VBK_ZAIM"}
+        For Each listName In contractLists.Concat(creditLists).Select(Function(l) l.Item2).Distinct()
             Dim old As Table = Nothing
             If tables.TryGetValue(listName, old) Then old.Rows.RemoveAll(Function(r) Normal(Cell(r, "XML_VBK_ID")) = Normal(row("XML_VBK_ID")))
         Next
         For Each d In details
             Dim lt As Table = Nothing
             If Not tables.TryGetValue(d.Item1, lt) Then lt = New Table()
-            d.Item2(d.Item1 & "_ID") = NextId(lt, d.Item1 & "_ID")
+            d.Item2(keys(d.Item1)) = NextId(lt, keys(d.Item1))
             d.Item2("XML_VBK_ID") = row("XML_VBK_ID")
             AddRow(d.Item1, lt, d.Item2)
         Next
