@@ -297,17 +297,18 @@ Partial Public Class Frm321P
                     src.RowFilter = "PR_USER_ADD = 'Рекомендовано системой и проверено пользователем'"
             End Select
 
-            FGridNotSend.DataSource = src
-            CountNotSend = src.Count()
-
-            DefButtons()
-            LbCountNotSend.Text = IIf(CountNotSend = 0, "0", (FGridNotSend.CurrentCell.RowNumber + 1).ToString).ToString & " / " & CountNotSend.ToString
-
+            ' Mono's DataGrid rebuilds a style added after the DataSource from the data's columns: the style comes first.
             If FTS_NOTSEND Is Nothing Then
                 SetTSForGrids("Frm321P_NOTSEND", "KFM", FTS_NOTSEND, FTS_NOTSENDColumnsCount, gGridFrm321P_NOTSEND, gGridFrm321P_NOTSEND_Flag_User)
             End If
             FGridNotSend.TableStyles.Clear()
             FGridNotSend.TableStyles.Add(FTS_NOTSEND)
+
+            FGridNotSend.DataSource = src
+            CountNotSend = src.Count()
+
+            DefButtons()
+            LbCountNotSend.Text = IIf(CountNotSend = 0, "0", (FGridNotSend.CurrentCell.RowNumber + 1).ToString).ToString & " / " & CountNotSend.ToString
 
             lbNamerNotSend.Text = ""
             If CountNotSend > 0 Then

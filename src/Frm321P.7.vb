@@ -43,6 +43,15 @@ Partial Public Class Frm321P
                 Case 1
                     dv.RowFilter = "TERROR IS NOT NULL OR SUME >= 600000"
             End Select
+            ' Mono's DataGrid rebuilds a style added after the DataSource from the data's columns: the style comes first.
+            'устанавливаем стиль таблицы
+            If FTS_MONITOR Is Nothing Then
+                SetTSForGrids("Frm321P_MONITOR", "MONITOR", FTS_MONITOR, FTS_MONITORColumnsCount, gGridFrm321P_MONITOR, gGridFrm321P_MONITOR_Flag_User)
+            End If
+
+            FGridMonitor.TableStyles.Clear()
+            FGridMonitor.TableStyles.Add(FTS_MONITOR)
+
             FGridMonitor.DataSource = dv
 
             CountMonitor = dv.Count
@@ -64,14 +73,6 @@ Partial Public Class Frm321P
             End If
 
             LbCountMonitor.Text = IIf(CountMonitor = 0, "0", (GridMonitor.CurrentCell.RowNumber + 1).ToString).ToString & " / " & CountMonitor.ToString
-
-            'устанавливаем стиль таблицы
-            If FTS_MONITOR Is Nothing Then
-                SetTSForGrids("Frm321P_MONITOR", "MONITOR", FTS_MONITOR, FTS_MONITORColumnsCount, gGridFrm321P_MONITOR, gGridFrm321P_MONITOR_Flag_User)
-            End If
-
-            FGridMonitor.TableStyles.Clear()
-            FGridMonitor.TableStyles.Add(FTS_MONITOR)
 
             LbNamerMonitor.Text = ""
             If (CountMonitor > 0) Then LbNamerMonitor.Text = IIf(CountMonitor = 0, "", FGridMonitor(FGridMonitor.CurrentRowIndex, GetColNumberByName(FTS_MONITOR, FTS_MONITORColumnsCount, "NAMER")).ToString.Trim)
