@@ -47,6 +47,163 @@ Public Class Jobs12_ToDoTests
         End Using
     End Sub
 
+    ' 12.26-12.29 behind the licence (closed, above): the window mnu321P's handler opens past its check. Two clients marked
+    ' for 321-П with their counterparties (as their cards save them) and the 321-П operation codes (a list of the database
+    ' that the seed leaves out); the two operations are typed in the record card («Добавить»): client and counterparty
+    ' chosen, № п/п first left empty (the card says so). Returns the messages shown; the window is closed with «Закрыть».
+    Private Function Window321P(tag As String, folder As String, work As Action(Of Frm321P), Optional reopened As Action(Of Frm321P_ADD) = Nothing) As List(Of String)
+        Dim blank = DBNull.Value
+        For Each pair In {"ООО «Альфа " & tag & "»|Alpha Trading GmbH " & tag, "АО «Бета " & tag & "»|Beta Handels AG " & tag}
+            Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@TELEX", "", "@TYPE", "U", "@PR_REZ", "R", "@NAMER", pair.Split("|"c)(0),
+                                "@NAMER_S", "", "@INN", "", "@KSTR", "643", "@CHECK321P", "*", "@UID", BCCAS.Current.User.UID)
+            Insert(db.ConnectionString(), "IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", client, "@NAMEP", pair.Split("|"c)(1), "@KODS", "276", "@INN", blank, "@TYPE", "1",
+                   "@REGION", blank, "@PUNKT", "Berlin", "@STREET", "Hauptstraße", "@HOUSE", "1", "@KORPUS", blank, "@OFFICE", blank, "@OGRNIP", blank, "@KIO", blank,
+                   "@OKATO", blank, "@DGR", blank, "@OKPO", blank, "@OKATO_LOC", blank, "@CHECK321P", "1")
+        Next
+        If Rows(db.ConnectionString(), "VIDOP_321P_SELECT", "@PR", 0).Rows.Count = 0 Then
+            Rows(db.ConnectionString(), "VIDOP_321P_INSERT", "@KOD", "6001", "@NAMEO", "Операция, в отношении которой возникают подозрения")
+        End If
+        Dim protocols = gPathProtokol
+        Dim main = MainWindow()
+        Using answers As New ModalAnswers() With {.Yes = True}
+            answers.Answer(Of Frm321P)(
+                Sub(f)
+                    f.BtnAdd.PerformClick()
+                    f.TxtFilePath.Text = folder
+                    work(f)
+                    f.btnClose.PerformClick()
+                    Assert.False(f.Visible)
+                End Sub).
+            Answer(Of Frm321P_ADD)(
+                Sub(c)
+                    If Not c.PRAdd Then reopened(c) : Return
+                    For Each op In {"Альфа|Alpha Trading GmbH|840|15000", "Бета|Beta Handels AG|978|40000"}
+                        Dim v = op.Split("|"c)
+                        c.cmbResident.SelectedIndex = c.cmbResident.Items.Cast(Of Object)().ToList().FindIndex(Function(x) x.ToString().Contains(v(0) & " " & tag))
+                        c.cmbListInPartner.SelectedIndex = c.cmbListInPartner.FindStringExact(v(1) & " " & tag)
+                        c.tbDATA.Text = Date.Today.ToString("dd.MM.yyyy")
+                        c.tbDATE_DEF_OPER.Text = Date.Today.ToString("dd.MM.yyyy")
+                        c.cmbKVALW.SelectedIndex = c.cmbKVALW.FindStringExact(v(2))
+                        c.tbSUM.Text = v(3)
+                        c.tbSUM_RUB.Text = (CInt(v(3)) * 90).ToString()
+                        c.cmbVO.SelectedIndex = 0
+                        c.tbPRIM.Text = "Оплата по контракту " & tag
+                        c.tbDESCR.Text = "Сомнительная операция"
+                        If c.tbNUMB_P.Text = "" Then c.BtnAdd.PerformClick() : c.tbNUMB_P.Text = "1"
+                        c.BtnAdd.PerformClick()
+                    Next
+                End Sub)
+            Try
+                ShowMain(main)
+                gPathProtokol = folder
+                Using frm As New Frm321P
+                    frm.ShowDialog()
+                End Using
+            Finally
+                gPathProtokol = protocols
+                CloseMainWindow()
+            End Try
+            Return answers.Texts
+        End Using
+    End Function
+
+    ''' <summary>The row of the not-sent list whose client's name holds the text, made current as a click on it makes it.</summary>
+    Private Shared Sub PickNotSendRow(name As String)
+        Frm321P.FGridNotSend.CurrentRowIndex = Array.FindIndex(NotSendClients(), Function(x) x.Contains(name))
+    End Sub
+
+    ''' <summary>The clients' names of the not-sent list, row by row.</summary>
+    Private Shared Function NotSendClients() As String()
+        Dim namer = TSGrids.GetColNumberByName(Frm321P.FTS_NOTSEND, Frm321P.FTS_NOTSENDColumnsCount, "NAMER")
+        Return Enumerable.Range(0, Frm321P.CountNotSend).Select(Function(i) Frm321P.FGridNotSend.Item(i, namer).ToString()).ToArray()
+    End Function
+
+    ' 12.26 «Добавить»: the two operations are saved with «Информация добавлена…» (the card shows the counterparty's country
+    ' and type), listed once «Применить условия отбора» reads the list again; «Изменить» reopens the first with its client,
+    ' counterparty and sum.
+    <Fact>
+    Public Sub Operations321P_TypedInTheCardAreSavedAndReopened()
+        Dim tag = Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "321P_" & tag)
+        IO.Directory.CreateDirectory(folder)
+        Dim listed As String() = Nothing, shown As String() = Nothing
+        Dim texts = Window321P(tag, folder,
+            Sub(f)
+                f.btnRefreshFilter.PerformClick()
+                listed = NotSendClients().Where(Function(x) x.Contains(tag)).ToArray()
+                PickNotSendRow("Альфа " & tag)
+                f.btnEdit.PerformClick()
+            End Sub,
+            Sub(c) shown = {c.Text, c.cmbResident.Text, c.cmbListInPartner.Text, c.tbNameSTR_IN_PART.Text, c.tbTYPE_InPart.Text, Decimal.Parse(c.tbSUM.Text).ToString("0"), c.cmbKVALW.Text})
+        Assert.Equal(1, texts.Where(Function(t) t.Contains("Отсутствует № п/п сведений")).Count())
+        Assert.Equal(2, texts.Where(Function(t) t.Contains("Информация добавлена в базу данных")).Count())
+        Assert.True(Not texts.Any(Function(t) t.Contains("Ошибка")), String.Join(" | ", texts))
+        Assert.Equal({"ООО «Альфа " & tag & "»", "АО «Бета " & tag & "»"}, listed)
+        Assert.Equal({"Коррекция операции", "ООО «Альфа " & tag & "»", "Alpha Trading GmbH " & tag, "ГЕРМАНИЯ", "Юридическое лицо", "15000", "840"}, shown)
+        IO.Directory.Delete(folder, True)
+    End Sub
+
+    ' 12.27 «Удалить» takes the chosen operation out of the list (asked first); «Выбрать все» ticks the rest for the file.
+    <Fact>
+    Public Sub Operations321P_DeletedAndTheRestTicked()
+        Dim tag = Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "321P_" & tag)
+        IO.Directory.CreateDirectory(folder)
+        Dim left As String() = Nothing, ticked As Boolean() = Nothing
+        Dim texts = Window321P(tag, folder,
+            Sub(f)
+                f.btnRefreshFilter.PerformClick()
+                PickNotSendRow("Бета " & tag)
+                f.btnDel.PerformClick()
+                left = NotSendClients().Where(Function(x) x.Contains(tag)).ToArray()
+                f.btnSelectAll.PerformClick()
+                Dim tick = TSGrids.GetColNumberByName(Frm321P.FTS_NOTSEND, Frm321P.FTS_NOTSENDColumnsCount, "PR_TO_REP")
+                ticked = Enumerable.Range(0, Frm321P.CountNotSend).Select(Function(i) CBool(Frm321P.FGridNotSend.Item(i, tick))).ToArray()
+            End Sub)
+        Assert.Contains(texts, Function(t) t.Contains("Вы действительно хотите удалить операцию"))
+        Assert.True(Not texts.Any(Function(t) t.Contains("Ошибка")), String.Join(" | ", texts))
+        Assert.Equal({"ООО «Альфа " & tag & "»"}, left)
+        Assert.NotEmpty(ticked)
+        Assert.All(ticked, Sub(x) Assert.True(x))
+        IO.Directory.Delete(folder, True)
+    End Sub
+
+    ' 12.29 «Показать» of the not-sent list and of the detected operations (seeded as the database's checks leave them:
+    ' the detection is the database's) writes each list with the columns its window shows.
+    <Fact>
+    Public Sub Operations321P_ShowWritesEachListWithItsColumns()
+        Dim tag = Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "321P_" & tag)
+        IO.Directory.CreateDirectory(folder)
+        Dim monitored As String = Nothing
+        Dim texts = Window321P(tag, folder,
+            Sub(f)
+                Dim client = Rows(db.ConnectionString(), "RESIDENTS_SELECT").Rows.Cast(Of DataRow)().First(Function(r) CStr(r("NAMER")) = "ООО «Альфа " & tag & "»")("RESIDENT_ID")
+                Insert(db.ConnectionString(), "ZAPROS_KFM_MONITOR_INSERT", "@MONITOR_ID", "@RESIDENT_ID", client, "@DATA", Date.Today, "@DIRECTION", "1", "@KODOP", "11100",
+                       "@CURREN", "840", "@SUM", 70000D, "@SUME", 6300000D, "@VO", "6001", "@P_NOTES", "Обнаружено " & tag)
+                f.btnRefreshFilter.PerformClick()
+                f.TxtFileName.Text = "REP" & tag.Substring(0, 5) & ".011"
+                f.btnToExcel.PerformClick()
+                f.TabOperations.SelectedTab = f.TabMonitor
+                monitored = f.LbNamerMonitor.Text
+                f.btnToExcelMonitor.PerformClick()
+            End Sub)
+        Assert.True(Not texts.Any(Function(t) t.Contains("Ошибка")), String.Join(" | ", texts))
+        Dim sheet = Function(name As String)
+                        Using book As New ClosedXML.Excel.XLWorkbook(IO.Path.Combine(folder, name))
+                            Return book.Worksheet(1).RowsUsed().Select(Function(r) r.Cells(1, r.LastCellUsed().Address.ColumnNumber).Select(Function(c) c.GetString()).ToList()).ToList()
+                        End Using
+                    End Function
+        Dim notSend = sheet("REP" & tag.Substring(0, 5) & "." & VK.ExcelExt)
+        Assert.Equal({"NAMER", "NUMB_P", "OPLATA_NPP", "DIRECTION", "DATA", "DATE_S", "CURREN", "SUM", "SUME", "VO", "DOP_V", "NUM_PAY_D", "DATE_PAY_D", "PRIM", "DESCR"}, notSend(0).Take(15))
+        Assert.Contains(notSend, Function(r) r(0) = "АО «Бета " & tag & "»" AndAlso r(7) = "40000" AndAlso r(13) = "Оплата по контракту " & tag)
+        Dim monitor = sheet("MONITOR." & VK.ExcelExt)
+        Assert.Equal({"NAMER", "ACC_B0", "DATA", "DATE_S", "DIRECTION", "KODOP", "CURREN", "SUM", "SUME"}, monitor(0).Take(9))
+        Assert.Contains(monitor, Function(r) r(0) = "ООО «Альфа " & tag & "»" AndAlso r(5) = "11100" AndAlso r(7) = "70000")
+        Assert.NotEqual("", monitored)
+        IO.Directory.Delete(folder, True)
+    End Sub
+
     ' 12.5 Контроль по 12-МР → Список Клиентов под особым контролем: the ticked clients are saved as the report's
     ' selection and the report is handed to the viewer.
     <Fact>
