@@ -68,10 +68,14 @@ Public Class Jobs12_ToDoTests
         Using answers As New ModalAnswers() With {.Yes = True}
             answers.Answer(Of Frm321P)(
                 Sub(f)
-                    f.BtnAdd.PerformClick()
-                    f.TxtFilePath.Text = folder
-                    work(f)
-                    f.btnClose.PerformClick()
+                    ' Closed here whatever the work meets: a failure closing it from outside would end the test run.
+                    Try
+                        f.BtnAdd.PerformClick()
+                        f.TxtFilePath.Text = folder
+                        work(f)
+                    Finally
+                        f.btnClose.PerformClick()
+                    End Try
                     Assert.False(f.Visible)
                 End Sub).
             Answer(Of Frm321P_ADD)(
@@ -126,11 +130,12 @@ Public Class Jobs12_ToDoTests
         Dim tag = Guid.NewGuid().ToString("N").Substring(0, 6)
         Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "321P_" & tag)
         IO.Directory.CreateDirectory(folder)
-        Dim listed As String() = Nothing, shown As String() = Nothing
+        Dim listed As String() = Nothing, shown As String() = Nothing, headers As String() = Nothing
         Dim texts = Window321P(tag, folder,
             Sub(f)
                 f.btnRefreshFilter.PerformClick()
                 listed = NotSendClients().Where(Function(x) x.Contains(tag)).ToArray()
+                headers = {"NAMER", "SUM"}.Select(Function(c) f.GridNotSend.TableStyles("KFM").GridColumnStyles(c)).Select(Function(c) String.Join(" ", c.HeaderText.Split({" "c, ControlChars.Cr, ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries))).ToArray()
                 PickNotSendRow("Альфа " & tag)
                 f.btnEdit.PerformClick()
             End Sub,
@@ -139,6 +144,7 @@ Public Class Jobs12_ToDoTests
         Assert.Equal(2, texts.Where(Function(t) t.Contains("Информация добавлена в базу данных")).Count())
         Assert.True(Not texts.Any(Function(t) t.Contains("Ошибка")), String.Join(" | ", texts))
         Assert.Equal({"ООО «Альфа " & tag & "»", "АО «Бета " & tag & "»"}, listed)
+        Assert.Equal({"Наименование Клиента Банка", "Сумма операции"}, headers)
         Assert.Equal({"Коррекция операции", "ООО «Альфа " & tag & "»", "Alpha Trading GmbH " & tag, "ГЕРМАНИЯ", "Юридическое лицо", "15000", "840"}, shown)
         IO.Directory.Delete(folder, True)
     End Sub
@@ -185,7 +191,8 @@ Public Class Jobs12_ToDoTests
                 f.TxtFileName.Text = "REP" & tag.Substring(0, 5) & ".011"
                 f.btnToExcel.PerformClick()
                 f.TabOperations.SelectedTab = f.TabMonitor
-                monitored = f.LbNamerMonitor.Text
+                f.btnRefreshFilter.PerformClick()
+                monitored = f.LbNamerMonitor.Text & " | " & String.Join(" | ", {"NAMER"}.Select(Function(c) f.GridMonitor.TableStyles("MONITOR").GridColumnStyles(c)).Select(Function(c) String.Join(" ", c.HeaderText.Split({" "c, ControlChars.Cr, ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries))))
                 f.btnToExcelMonitor.PerformClick()
             End Sub)
         Assert.True(Not texts.Any(Function(t) t.Contains("Ошибка")), String.Join(" | ", texts))
@@ -200,7 +207,7 @@ Public Class Jobs12_ToDoTests
         Dim monitor = sheet("MONITOR." & VK.ExcelExt)
         Assert.Equal({"NAMER", "ACC_B0", "DATA", "DATE_S", "DIRECTION", "KODOP", "CURREN", "SUM", "SUME"}, monitor(0).Take(9))
         Assert.Contains(monitor, Function(r) r(0) = "ООО «Альфа " & tag & "»" AndAlso r(5) = "11100" AndAlso r(7) = "70000")
-        Assert.NotEqual("", monitored)
+        Assert.Equal("ООО «Альфа " & tag & "» | Наименование Клиента Банка", monitored)
         IO.Directory.Delete(folder, True)
     End Sub
 
