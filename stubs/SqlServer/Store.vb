@@ -472,7 +472,7 @@ Public Class SqlStore
             If current IsNot Nothing AndAlso verb <> "SELECT" AndAlso verb <> "SEL" Then Audit(tableName, verb, current, passed)
             If name = "LOG_IN_OUT_SELECT" AndAlso res.Sets.Count > 0 Then CodeNames(res.Sets(0))
             If name = "XML_VBK_ZAPROS_DFMVK_SELECT" AndAlso selected IsNot Nothing Then VbkRequestArchiveStatus(res.Sets(0), selected, passed)
-            If (name = "SPR_CONFIRM_SELECT_SPD" OrElse name = "SPR_VAL_OPR_SELECT_SVO") AndAlso res.Sets.Count > 0 Then OnePerCertificate(res.Sets(0), name = "SPR_CONFIRM_SELECT_SPD")
+            If (name = "SPR_CONFIRM_SELECT_SPD" OrElse name = "SPR_VAL_OPR_SELECT_SVO" OrElse name = "SPR_CONFIRM_SELECT_HEADER_SPR") AndAlso res.Sets.Count > 0 Then OnePerCertificate(res.Sets(0), name.StartsWith("SPR_CONFIRM"))
             ' An electronic copy's NAME_PATH_URL, as its lists show it: the path or URL, else the name of the file kept here.
             If tableName = "GRAFIC_FILES" AndAlso res.Sets.Count > 0 Then
                 Dim url = res.Sets(0).Columns.IndexOf("NAME_PATH_URL"), p = res.Sets(0).Columns.IndexOf("PATH"), n = res.Sets(0).Columns.IndexOf("NAME_FILE")
@@ -3850,8 +3850,9 @@ Public Class SqlStore
 
     ''' <summary>SPR_CONFIRM_SELECT_SPD / SPR_VAL_OPR_SELECT_SVO list certificates, not their PD / operations: one row per
     ''' certificate (an SPD by PS_ID + SPR_ID, the 181-И card numbers them per UK; an SVO by SPR_ID, numbered per client), its
-    ''' first PD's or operation's, with, where asked, the count of its rows (N_ROWS) and their sum in the contract's currency
-    ''' (TOTAL_VALK the rows' VALK, TOTAL_SUMK their SUMK); none for the rows outside any certificate.</summary>
+    ''' first PD's or operation's, with, where asked, the count of its rows (N_ROWS), their sum in the contract's currency
+    ''' (TOTAL_VALK the rows' VALK, TOTAL_SUMK their SUMK) and the lowest and highest of their numbers (NPP_FIRST, NPP_LAST:
+    ''' SPR_CONFIRM_SELECT_HEADER_SPR, the header of one); none for the rows outside any certificate.</summary>
     Private Shared Sub OnePerCertificate(rs As ResultSet, perUk As Boolean)
         Dim at = Function(c As String) rs.Columns.FindIndex(Function(x) x.Equals(c, StringComparison.OrdinalIgnoreCase))
         Dim i = at("SPR_ID"), u = If(perUk, at("PS_ID"), -1)
@@ -3861,6 +3862,9 @@ Public Class SqlStore
             If at("N_ROWS") >= 0 Then g.First()(at("N_ROWS")) = g.Count()
             If at("TOTAL_VALK") >= 0 AndAlso at("VALK") >= 0 Then g.First()(at("TOTAL_VALK")) = g.First()(at("VALK"))
             If at("TOTAL_SUMK") >= 0 AndAlso at("SUMK") >= 0 Then g.First()(at("TOTAL_SUMK")) = g.Sum(Function(r) Amount(r(at("SUMK"))))
+            Dim npp = If(at("NPP") < 0, New List(Of Integer), g.Where(Function(r) Not TypeOf r(at("NPP")) Is DBNull).Select(Function(r) CInt(Amount(r(at("NPP"))))).ToList())
+            If at("NPP_FIRST") >= 0 AndAlso npp.Count > 0 Then g.First()(at("NPP_FIRST")) = npp.Min()
+            If at("NPP_LAST") >= 0 AndAlso npp.Count > 0 Then g.First()(at("NPP_LAST")) = npp.Max()
         Next
         Dim seen As New HashSet(Of String)
         rs.Rows.RemoveAll(Function(r) TypeOf r(i) Is DBNull OrElse Not seen.Add(key(r)))

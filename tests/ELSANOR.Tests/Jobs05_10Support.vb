@@ -133,9 +133,10 @@ Public Class DocumentJobs
 
     ''' <summary>
     ''' A confirming document (181-И, code kodd, from Germany, of the given currencies and sums) of the UK entered as a new
-    ''' certificate in its card from the certificate list's «Добавить» (notCalc: not counted in the totals); returns its PD_ID.
+    ''' certificate in its card from the certificate list's «Добавить» (notCalc: not counted in the totals), or with spr into
+    ''' the UK's certificate of that number, chosen in the list, by «Добавить ПД»; returns its PD_ID.
     ''' </summary>
-    Public Function AddDocument(ps As Integer, nDoc As String, sum As String, Optional valk As String = "840", Optional sumk As String = Nothing, Optional notCalc As Boolean = False, Optional kodd As String = "02_3") As Integer
+    Public Function AddDocument(ps As Integer, nDoc As String, sum As String, Optional valk As String = "840", Optional sumk As String = Nothing, Optional notCalc As Boolean = False, Optional kodd As String = "02_3", Optional spr As Integer = 0) As Integer
         Dim frm = Open(Of FrmMDI_SPD)(MDI.MDIForm.SPD)
         Using answers = New ModalAnswers() With {.Yes = True}
             answers.Answer(Of FrmSPR_CONFIRMD_181I)(
@@ -154,8 +155,13 @@ Public Class DocumentJobs
                     d.chkPR_NOT_CALC.Checked = notCalc
                     d.cmdAdd.PerformClick()
                 End Sub)
-            frm.Add("2")
-            Assert.True(answers.Texts.Count >= 1 AndAlso answers.Texts(0).Contains("Справка добавлена."), String.Join(" | ", answers.Texts))
+            If spr = 0 Then
+                frm.Add("2")
+            Else
+                frm.GridSPD.CurrentCell = CType(frm.GridSPD, DataGridView).Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PS_ID").Value) = ps AndAlso CInt(r.Cells("SPR_ID").Value) = spr).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+                frm.AddPD()
+            End If
+            Assert.True(answers.Texts.Count >= 1 AndAlso answers.Texts(0).Contains(If(spr = 0, "Справка добавлена.", "Подтверждающий документ добавлен.")), String.Join(" | ", answers.Texts))
         End Using
         frm.Dispose() ' the list window closed, as the user leaves it
         Return Rows("SPR_CONFIRM_SELECT_PD_181I", "@RESIDENT_ID", ResidentID).Rows.Cast(Of DataRow).Max(Function(r) CInt(r("PD_ID")))

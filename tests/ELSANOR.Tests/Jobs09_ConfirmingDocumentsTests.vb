@@ -57,6 +57,19 @@ Public Class Jobs09_ConfirmingDocumentsTests
                          CType(frm.Table, DataGridView).Rows.Cast(Of DataGridViewRow).OrderBy(Function(r) CInt(r.Cells("PD_ID").Value)).
                              Select(Function(r) String.Join(" | ", {"N_PS", "N_KONTR", "D_KONTR"}.Select(Function(k) String.Format("{0:dd.MM.yyyy}", r.Cells(k).Value).Trim()))))
             Assert.All(CType(frm.Table, DataGridView).Rows.Cast(Of DataGridViewRow), Sub(r) Assert.Equal("181-И", String.Format("{0}", r.Cells("PRIZ_138_TEXT").Value))) ' the card's instruction
+
+            ' A second PD typed in the first one's certificate; «Изменить» on the first opens its card with its fields and its
+            ' certificate's: number, date of presentation, the lowest and highest number of its PD.
+            Dim spr = CInt(jobs.Rows("SPR_CONFIRM_SELECT_BY_ID", "@PD_ID", a).Rows(0)("SPR_ID"))
+            jobs.AddDocument(ps, "ГТД-3", "5", spr:=spr)
+            frm = jobs.Open(Of FrmMDI_PD)(MDI.MDIForm.PD)
+            frm.Table.CurrentCell = CType(frm.Table, DataGridView).Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PD_ID").Value) = a).Cells("PD_ID")
+            Dim shown As String = Nothing
+            Using answers = New ModalAnswers().Answer(Of FrmPDD)(Sub(d) shown = String.Join(" | ", d.Text, d.cmbNumberSpravki.Text, d.tbD_PRED.Text, d.tbNPP_First.Text, d.tbNPP_Last.Text, d.tbNPP.Text, d.tbN_GTD.Text, d.tbSUMK.Text))
+                frm.Edit()
+                Assert.Empty(answers.Texts)
+            End Using
+            Assert.Equal(String.Join(" | ", "Редактирование подтверждающего документа", spr, "02.05.2024", "1", "2", "1", "ГТД-1", "10"), shown)
         End Using
     End Sub
 
