@@ -100,8 +100,16 @@ Public Class Jobs15_ClientExchangeTests
     Public Sub ReceiveFromClient_ReadsTheClientsFile()
         Dim inn = "77" & New Random().Next(10000000, 99999999)
         Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@TYPE", "U", "@NAMER", "ООО «Участник ВЭД»", "@NAMER_FOR_LIST", "ООО «Участник ВЭД»", "@INN", inn)
+        ' Its UKs (of the kind the number's 20th digit names), each on a contract of its own, as the contract and UK cards save them.
         Dim contract, credit As Integer
-        Dim nContract = Jobs13_ListsTests.RegisteredUk(db.ConnectionString(), client, "1", contract), nCredit = Jobs13_ListsTests.RegisteredUk(db.ConnectionString(), client, "5", credit)
+        Dim nContract = (New Random().Next(10000000, 99999999)).ToString() & "/1000/0000/1/1", nCredit = (New Random().Next(10000000, 99999999)).ToString() & "/1000/0000/5/1"
+        For Each u In {(nContract, "1"), (nCredit, "5")}
+            Dim dog = Rows(db.ConnectionString(), "DOGOVOR_INSERT", "@RESIDENT_ID", client, "@VID_KONTR", u.Item2, "@N_KONTR", "К-" & u.Item1.Substring(0, 8), "@D_KONTR", New Date(2024, 1, 15),
+                           "@KVALK", "840", "@SUMK", 1000D, "@D_END", New Date(2026, 12, 31), "@UID", BCCAS.Current.User.UID, "@DOG_ID_ORIGINAL", 0, "@DOG_ID", 0, "@DOG_NPP", 0, "@RC", 0).Rows(0)
+            Dim ps = Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@NAMEB_OFORM", "АО «Банк»", "@D_PS", New Date(2024, 2, 1), "@N_PS", u.Item1,
+                            "@NAMER", "ООО «Участник ВЭД»", "@DOG_ID", dog("DOG_ID"), "@DOG_NPP", dog("DOG_NPP"))
+            If u.Item2 = "1" Then contract = ps Else credit = ps
+        Next
         Dim main = MainWindow()
         Dim xml = Path.Combine(Path.GetTempPath(), "client_" & Guid.NewGuid().ToString("N") & ".oub")
         Dim sent As New DataSet("SELNEZO") With {.Namespace = gBankRegNumber & inn}
@@ -123,7 +131,7 @@ Public Class Jobs15_ClientExchangeTests
         ' The certificates as the window lists them (*_ALL: one row a certificate) and their rows (U_SPR_CONFIRM, U_SPR_VAL_OPR,
         ' as DSetSELNEZO declares them, the PD's D_DOC and the operation's D_SPR dates, which their authorisation reads): PD
         ' certificate 11 of two rows, 12 under the UK not held, 13 with no UK number, operations certificate 21.
-        For Each c In {"U_SPR_CONFIRM_ALL:SELECT_FLAG,PS_ID,SPR_ID,PS__N_PS,NPP_COUNT", "U_SPR_CONFIRM:SELECT_FLAG,PS_ID,SPR_ID,NPP,N_GTD,PS__N_PS,D_DOC",
+        For Each c In {"U_SPR_CONFIRM_ALL:SELECT_FLAG,PS_ID,SPR_ID,PS__N_PS,NPP_COUNT", "U_SPR_CONFIRM:SELECT_FLAG,PS_ID,SPR_ID,NPP,N_GTD,PS__N_PS,D_DOC,PRIZ_138",
                        "U_SPR_VAL_OPR_ALL:SELECT_FLAG,SPR_ID,NPP_COUNT", "U_SPR_VAL_OPR:SELECT_FLAG,SPR_ID,NPP,N_UVED,KODOP,SUMP,PS__N_PS,D_SPR"}
             Dim table = sent.Tables.Add(c.Split(":"c)(0))
             For Each col In c.Split(":"c)(1).Split(","c)
@@ -133,10 +141,10 @@ Public Class Jobs15_ClientExchangeTests
         sent.Tables("U_SPR_CONFIRM_ALL").Rows.Add(False, "201", "11", nContract, "2")
         sent.Tables("U_SPR_CONFIRM_ALL").Rows.Add(False, "203", "12", "26129999/1481/0000/2/1", "1")
         sent.Tables("U_SPR_CONFIRM_ALL").Rows.Add(False, "", "13", "", "1")
-        sent.Tables("U_SPR_CONFIRM").Rows.Add(False, "201", "11", "1", "10702010/010124/0000001", nContract, #1/10/2024#)
-        sent.Tables("U_SPR_CONFIRM").Rows.Add(False, "201", "11", "2", "10702010/010124/0000003", nContract, #1/10/2024#)
-        sent.Tables("U_SPR_CONFIRM").Rows.Add(False, "203", "12", "1", "10702010/010124/0000002", "26129999/1481/0000/2/1", #1/10/2024#)
-        sent.Tables("U_SPR_CONFIRM").Rows.Add(False, "", "13", "1", "10702010/010124/0000004", "", #1/10/2024#)
+        sent.Tables("U_SPR_CONFIRM").Rows.Add(False, "201", "11", "1", "10702010/010124/0000001", nContract, #1/10/2024#, "2")
+        sent.Tables("U_SPR_CONFIRM").Rows.Add(False, "201", "11", "2", "10702010/010124/0000003", nContract, #1/10/2024#, "2")
+        sent.Tables("U_SPR_CONFIRM").Rows.Add(False, "203", "12", "1", "10702010/010124/0000002", "26129999/1481/0000/2/1", #1/10/2024#, "2")
+        sent.Tables("U_SPR_CONFIRM").Rows.Add(False, "", "13", "1", "10702010/010124/0000004", "", #1/10/2024#, "2")
         sent.Tables("U_SPR_VAL_OPR_ALL").Rows.Add(False, "21", "1")
         sent.Tables("U_SPR_VAL_OPR").Rows.Add(False, "21", "1", "5", "10100", 150.5D, nCredit, #3/20/2024#)
         sent.WriteXml(xml)
@@ -202,6 +210,15 @@ Public Class Jobs15_ClientExchangeTests
             Run(main, "mnuPD_Click")
             Dim pd = DirectCast(main.GetMDIForm(MDI.MDIForm.PD), FrmMDI_PD).Table
             Assert.Equal({Color.Blue, Color.Blue}, CType(pd, DataGridView).Rows.Cast(Of DataGridViewRow).Where(Function(r) CInt(r.Cells("RESIDENT_ID").Value) = client).Select(Function(r) pd.GetRowColor(r.Index)))
+            ' The toolbar's «Изменить» on the first opens its card with its fields and its certificate's, «Дата загрузки» today and «Авторизовать» offered.
+            CType(pd, DataGridView).CurrentCell = CType(pd, DataGridView).Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("RESIDENT_ID").Value) = client AndAlso Convert.ToString(r.Cells("N_GTD").Value) = "10702010/010124/0000001").Cells("N_GTD")
+            MDI.SelectDocument(MDI.MDIForm.PD)
+            Dim pdCard As String = Nothing
+            Using answers = New ModalAnswers().Answer(Of FrmPDD)(Sub(d) pdCard = String.Join(" | ", d.Text, d.cmbNumberSpravki.Text, d.tbNPP_First.Text, d.tbNPP_Last.Text, d.tbNPP.Text, d.tbN_GTD.Text, d.tbD_DOC.Text, Left(d.tbD_LOAD.Text, 10), d.BtnAutor.Text, d.BtnAutor.Enabled))
+                Run(main, "toolActions_ItemClicked", main.toolActions, New ToolStripItemClickedEventArgs(main.btnEdit))
+                Assert.Empty(answers.Texts)
+            End Using
+            Assert.Equal(String.Join(" | ", "Редактирование подтверждающего документа", "11", "1", "2", "1", "10702010/010124/0000001", "10.01.2024", Today.ToString("dd.MM.yyyy"), "Авторизовать", True), pdCard)
             Run(main, "mnuSprConfirm_Click")
             For i = 0 To spd.GridPD.RowCount - 1
                 spd.GridPD.CurrentCell = CType(spd.GridPD, DataGridView).Rows(i).Cells("N_GTD")
