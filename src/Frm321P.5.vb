@@ -388,6 +388,12 @@ Partial Public Class Frm321P
                     DV.RowFilter = "SUBSTRING(DBFFILENAME, 6, 1) = '1'"
             End Select
 
+            ' Mono's DataGrid rebuilds a style added after the DataSource from the data's columns: the style comes first.
+            If FTS_SEND Is Nothing Then SetTSForGrids("Frm321P_SEND", "KFM_SEND", FTS_SEND, FTS_SENDColumnsCount, gGridFrm321P_SEND, gGridFrm321P_SEND_Flag_User)
+
+            FGridSend.TableStyles.Clear()
+            FGridSend.TableStyles.Add(FTS_SEND)
+
             FGridSend.DataSource = DV
             CountSend = DV.Count
 
@@ -402,10 +408,6 @@ Partial Public Class Frm321P
             End If
 
             LbCountSend.Text = IIf((CountSend = 0), "0", (FGridSend.CurrentCell.RowNumber + 1).ToString).ToString() & " / " & CountSend.ToString
-            If FTS_SEND Is Nothing Then SetTSForGrids("Frm321P_SEND", "KFM_SEND", FTS_SEND, FTS_SENDColumnsCount, gGridFrm321P_SEND, gGridFrm321P_SEND_Flag_User)
-
-            FGridSend.TableStyles.Clear()
-            FGridSend.TableStyles.Add(FTS_SEND)
 
             lbNamerSend.Text = ""
             If CountSend > 0 Then lbNamerSend.Text = IIf((CountSend = 0), "", FGridSend.Item(FGridSend.CurrentRowIndex, GetColNumberByName(FTS_SEND, FTS_SENDColumnsCount, "NAMER")).ToString().Trim())

@@ -1833,6 +1833,16 @@ Public Class SqlStore
         Return res
     End Function
 
+    ''' <summary>A row's TABLE.COLUMN: that column of the row of TABLE by the table's key (procedures.tsv) the row holds, NULL
+    ''' without one; an answer column NAME=TABLE.COLUMN of procedures.tsv is joined so (Joined), as are OTCHET_OPLATA_2's fragments.</summary>
+    Private Function RecordColumn(r As Dictionary(Of String, Object), tableName As String, column As String) As Object
+        Dim t As Table = Nothing, key As String = Nothing
+        If Not tables.TryGetValue(tableName, t) OrElse Not keys.TryGetValue(tableName, key) Then Return DBNull.Value
+        Dim parts = key.Split("+"c).Where(Function(k) Not TypeOf Value(r, k) Is DBNull).ToList()
+        Dim row = If(parts.Count = 0, Nothing, t.Rows.FirstOrDefault(Function(x) parts.All(Function(k) Normal(Cell(x, k)) = Normal(Value(r, k)))))
+        Return If(row Is Nothing, DBNull.Value, Value(row, column))
+    End Function
+
     ''' <summary>OTCHET_OPLATA_2 (11.20), the payments' additional list: the stored payments (OPLATA) narrowed by the WHERE
     ''' fragments @S1..@S22 the form FrmOTСHET_OPLATA_2 builds (" And TABLE.COLUMN op literal", IS [NOT] NULL, And/Or in
     ''' brackets, CHARINDEX, IN (SELECT T.C FROM T WHERE ...)), in the order of the sort @S21 (" ORDER BY TABLE.COLUMN [ASC|DESC], ...",
@@ -1852,14 +1862,7 @@ Public Class SqlStore
         Dim payments As Table = Nothing
         If Not tables.TryGetValue("OPLATA", payments) Then payments = New Table()
         Dim columnsOf = Function(r As Dictionary(Of String, Object)) As Func(Of String, String, Object)
-                            Return Function(tb, c)
-                                       If tb.Equals("OPLATA", StringComparison.OrdinalIgnoreCase) Then Return Value(r, c)
-                                       Dim t As Table = Nothing, key As String = Nothing
-                                       If Not tables.TryGetValue(tb, t) OrElse Not keys.TryGetValue(tb, key) Then Return DBNull.Value
-                                       Dim parts = key.Split("+"c).Where(Function(k) Not TypeOf Value(r, k) Is DBNull).ToList()
-                                       Dim row = If(parts.Count = 0, Nothing, t.Rows.FirstOrDefault(Function(x) parts.All(Function(k) Normal(Cell(x, k)) = Normal(Value(r, k)))))
-                                       Return If(row Is Nothing, DBNull.Value, Value(row, c))
-                                   End Function
+                            Return Function(tb, c) If(tb.Equals("OPLATA", StringComparison.OrdinalIgnoreCase), Value(r, c), RecordColumn(r, tb, c))
                         End Function
         Dim rows = payments.Rows.Where(Function(r) test(columnsOf(r))).ToList()
         For Each term In Text.RegularExpressions.Regex.Matches(part("S21"), "(\w+)\.(\w+)(\s+DESC\b)?", Text.RegularExpressions.RegexOptions.IgnoreCase).Cast(Of Text.RegularExpressions.Match)().Reverse()
@@ -2696,7 +2699,9 @@ Public Class SqlStore
     ''' out of passed): a line naming a key reads that key's row only (an id of 0, a code '' none: a new UK card, a
     ''' counterparty without a country); VID_KONTR_SELECT @TYPE 3 and 4 (the contract cards' lists) the kinds that are not
     ''' credit agreements (TYPE 2); DOGOVOR_SELECT_BY_ID's and DOGOVOR_SELECT's @VID_KONTR a class (1 contracts, 5 credit agreements; DOGOVOR_SELECT's '' all); the
-    ''' *_LAST_NPP procedures each contract's last version; IN_PART_SELECT_BY_PS, for a UK on a contract, the counterparties of the UK and of its contract.</summary>
+    ''' *_LAST_NPP procedures each contract's last version; IN_PART_SELECT_BY_PS, for a UK on a contract, the counterparties of the UK and of its contract;
+    ''' ZAPROS_KFM_ALL_SEND_SELECT the 321-П operations written into a DBF file (ZAPROS_KFM_ID, kept by ZAPROS_KFM_ALL_SAVE_DATE_P),
+    ''' ZAPROS_KFM_ALL_SELECT and its export the others.</summary>
     Private Function NarrowedBy(name As String, info As ProcInfo, passed As Dictionary(Of String, Object)) As Func(Of Dictionary(Of String, Object), Boolean)
         Dim keyValue = If(info.Key <> "" AndAlso Not info.Key.Contains("+") AndAlso passed.ContainsKey(info.Key), passed(info.Key), Nothing)
         Dim notCredit = name = "VID_KONTR_SELECT" AndAlso passed.ContainsKey("TYPE") AndAlso (Normal(passed("TYPE")) = "3" OrElse Normal(passed("TYPE")) = "4")
@@ -2710,6 +2715,7 @@ Public Class SqlStore
         ' 1), ЭСКР's and ЭККР's credit agreements' (0); their UK boxes' PS_SELECT @TYPE 1 and 2 so (Filtered, as UK_SELECT_181).
         Dim kind = If(name.StartsWith("U4512_LIST_"), If(name.EndsWith("KR"), "0", "1"), Nothing)
         Dim last = name.EndsWith("_LAST_NPP")
+        Dim sent As Boolean? = If(name = "ZAPROS_KFM_ALL_SEND_SELECT", True, If(name = "ZAPROS_KFM_ALL_SELECT" OrElse name = "ZAPROS_KFM_EXPORT_EXCEL", False, CType(Nothing, Boolean?)))
         Dim partner As Object = Nothing, ofUk As Object = Nothing
         If name = "IN_PART_SELECT_BY_PS" AndAlso passed.ContainsKey("PS_ID") Then
             Dim ps As Table = Nothing
@@ -2723,7 +2729,8 @@ Public Class SqlStore
                            (Not notCredit OrElse Normal(Cell(r, "TYPE")) <> "2") AndAlso
                            (Not credit.HasValue OrElse IsCredit(Value(r, "VID_KONTR")) = credit.Value) AndAlso
                            (kind Is Nothing OrElse Normal(Value(r, "IS_CONTRACT")) = kind) AndAlso
-                           (Not last OrElse CInt(Computed("PR_LAST", r)) = 1)
+                           (Not last OrElse CInt(Computed("PR_LAST", r)) = 1) AndAlso
+                           (Not sent.HasValue OrElse (TypeOf Cell(r, "ZAPROS_KFM_ID") Is DBNull) <> sent.Value)
     End Function
 
     ''' <summary>@FLAG_NO_AUTHORISE 1, the lists' filter «not authorised» (payments, PD, VO, UK, contracts): only the rows
@@ -2983,9 +2990,9 @@ Public Class SqlStore
            Decimal.TryParse(TdsType.ToText(v).Trim(), NumberStyles.Float, CultureInfo.InvariantCulture, d) Then Return d
         If TypeOf v Is String AndAlso (column.EndsWith("_ID", StringComparison.OrdinalIgnoreCase) OrElse column.Equals("NPP", StringComparison.OrdinalIgnoreCase)) AndAlso
            Integer.TryParse(DirectCast(v, String).Trim(), NumberStyles.None, CultureInfo.InvariantCulture, n) Then Return n
-        ' A date column (D_*, *_D_*, *DATE*, DKOR, GD1 of a DT, UPD_SF the time a statistical form was changed) passed as
-        ' its text yyyyMMdd [HH:mm[:ss]] (FrmGTD_ES, a literal of STAT_INSERT) or dd.MM.yyyy HH:mm[:ss] (FrmSTAT_ES) is kept as a date.
-        If TypeOf v Is String AndAlso Text.RegularExpressions.Regex.IsMatch(column, "^(D_.*|.*_D_.*|.*DATE.*|DKOR|GD\d|UPD_.*)$", Text.RegularExpressions.RegexOptions.IgnoreCase) AndAlso
+        ' A date column (D_*, *_D_*, *DATE*, DATA and DATA_* of 321-П, DKOR, GD1 of a DT, UPD_SF the time a statistical form was changed) passed as
+        ' its text yyyyMMdd [HH:mm[:ss]] (FrmGTD_ES, a literal of STAT_INSERT, of ZAPROS_KFM_ALL_INSERT) or dd.MM.yyyy HH:mm[:ss] (FrmSTAT_ES) is kept as a date.
+        If TypeOf v Is String AndAlso Text.RegularExpressions.Regex.IsMatch(column, "^(D_.*|.*_D_.*|.*DATE.*|DATA(_.*)?|DKOR|GD\d|UPD_.*)$", Text.RegularExpressions.RegexOptions.IgnoreCase) AndAlso
            Text.RegularExpressions.Regex.IsMatch(DirectCast(v, String).Trim(), "^(\d{8}( \d{2}:\d{2}(:\d{2})?)?|\d{2}\.\d{2}\.\d{4} \d{2}:\d{2}(:\d{2})?)$") Then Return TdsType.ToDate(DirectCast(v, String).Trim())
         ' A receipt's file (REPLY, varbinary) passed as its text (the 788-П receipt loaders read it as windows-1251) is kept
         ' as the bytes of that text in code page 1251.
@@ -3025,8 +3032,9 @@ Public Class SqlStore
     ''' counterparties and of accounts, countries, currencies, the client's residence), the row's short name for lists, the
     ''' counterparty's name (a contract's too: IN_PART_NAMEP) and country, a UK's contract columns, the UK's and the client's columns of their records (the UK's of a row kept by its document: its document's), a violation's UK (SPR_PS_ID) and match to an e-copy (GF_FILES_ID_INFO), a group's number of clients (RESIDENTS_COUNT), the last version of a contract (LAST_DOG_NPP) and
     ''' whether its kind is a contract's (IS_CONTRACT: 1, a credit agreement's 0; a UK's from its contract, else from the
-    ''' kind digit of its number, as the row answers it: a row kept by its document its document's UK's); any other is NULL (RC 0, messages empty).</summary>
+    ''' kind digit of its number, as the row answers it: a row kept by its document its document's UK's); a TABLE.COLUMN that of its row of TABLE (RecordColumn); any other is NULL (RC 0, messages empty).</summary>
     Private Function Joined(column As String, r As Dictionary(Of String, Object)) As Object
+        If column.Contains(".") Then Return RecordColumn(r, column.Split("."c)(0), column.Split("."c)(1))
         Select Case column.ToUpperInvariant()
             Case "LAST_DOG_NPP"
                 Dim t As Table = Nothing

@@ -48,9 +48,9 @@ Public Class Jobs12_ToDoTests
     End Sub
 
     ' 12.26-12.29 behind the licence (closed, above): the window mnu321P's handler opens past its check. Two clients marked
-    ' for 321-П with their counterparties (as their cards save them) and the 321-П operation codes (a list of the database
-    ' that the seed leaves out); the two operations are typed in the record card («Добавить»): client and counterparty
-    ' chosen, № п/п first left empty (the card says so). Returns the messages shown; the window is closed with «Закрыть».
+    ' for 321-П with their counterparties (as their cards save them); the two operations are typed in the record card
+    ' («Добавить»): client and counterparty chosen, № п/п first left empty (the card says so). Returns the messages shown;
+    ' the window is closed with «Закрыть».
     Private Function Window321P(tag As String, folder As String, work As Action(Of Frm321P), Optional reopened As Action(Of Frm321P_ADD) = Nothing) As List(Of String)
         Dim blank = DBNull.Value
         For Each pair In {"ООО «Альфа " & tag & "»|Alpha Trading GmbH " & tag, "АО «Бета " & tag & "»|Beta Handels AG " & tag}
@@ -60,9 +60,6 @@ Public Class Jobs12_ToDoTests
                    "@REGION", blank, "@PUNKT", "Berlin", "@STREET", "Hauptstraße", "@HOUSE", "1", "@KORPUS", blank, "@OFFICE", blank, "@OGRNIP", blank, "@KIO", blank,
                    "@OKATO", blank, "@DGR", blank, "@OKPO", blank, "@OKATO_LOC", blank, "@CHECK321P", "1")
         Next
-        If Rows(db.ConnectionString(), "VIDOP_321P_SELECT", "@PR", 0).Rows.Count = 0 Then
-            Rows(db.ConnectionString(), "VIDOP_321P_INSERT", "@KOD", "6001", "@NAMEO", "Операция, в отношении которой возникают подозрения")
-        End If
         Dim protocols = gPathProtokol
         Dim main = MainWindow()
         Using answers As New ModalAnswers() With {.Yes = True}
@@ -150,12 +147,14 @@ Public Class Jobs12_ToDoTests
     End Sub
 
     ' 12.27 «Удалить» takes the chosen operation out of the list (asked first); «Выбрать все» ticks the rest for the file.
+    ' 12.28 «Сформировать DBF-файл ОЭС» (performer and phone typed) writes the ticked operation into the DBF file named
+    ' in the window, with its client and counterparty, and moves it to the sent list, listed there with its file.
     <Fact>
     Public Sub Operations321P_DeletedAndTheRestTicked()
         Dim tag = Guid.NewGuid().ToString("N").Substring(0, 6)
         Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "321P_" & tag)
         IO.Directory.CreateDirectory(folder)
-        Dim left As String() = Nothing, ticked As Boolean() = Nothing
+        Dim left As String() = Nothing, ticked As Boolean() = Nothing, notSent As String() = Nothing, sent As String() = Nothing, file As String = Nothing
         Dim texts = Window321P(tag, folder,
             Sub(f)
                 f.btnRefreshFilter.PerformClick()
@@ -165,12 +164,40 @@ Public Class Jobs12_ToDoTests
                 f.btnSelectAll.PerformClick()
                 Dim tick = TSGrids.GetColNumberByName(Frm321P.FTS_NOTSEND, Frm321P.FTS_NOTSENDColumnsCount, "PR_TO_REP")
                 ticked = Enumerable.Range(0, Frm321P.CountNotSend).Select(Function(i) CBool(Frm321P.FGridNotSend.Item(i, tick))).ToArray()
+                f.cmbFIO.Text = "Иванов И.И."
+                f.tbKOD_TELEFON.Text = "495"
+                f.txtTELEFON.Text = "1234567"
+                file = IO.Path.Combine(folder, f.TxtFileName.Text)
+                f.btnMakeFileZapros.PerformClick()
+                notSent = NotSendClients().Where(Function(x) x.Contains(tag)).ToArray()
+                Dim column = Function(c As String) TSGrids.GetColNumberByName(Frm321P.FTS_SEND, Frm321P.FTS_SENDColumnsCount, c)
+                sent = Enumerable.Range(0, Frm321P.CountSend).Select(Function(i) String.Join("|", {"NAMER", "SUM", "CURREN", "DBFFILENAME"}.Select(Function(c) Frm321P.FGridSend.Item(i, column(c)).ToString().Trim()))).Where(Function(x) x.Contains(tag)).
+                    Concat({"NAMER", "DBFFILENAME"}.Select(Function(c) String.Join(" ", f.GridSend.TableStyles("KFM_SEND").GridColumnStyles(c).HeaderText.Split({" "c, ControlChars.Cr, ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries)))).ToArray()
             End Sub)
         Assert.Contains(texts, Function(t) t.Contains("Вы действительно хотите удалить операцию"))
         Assert.True(Not texts.Any(Function(t) t.Contains("Ошибка")), String.Join(" | ", texts))
         Assert.Equal({"ООО «Альфа " & tag & "»"}, left)
         Assert.NotEmpty(ticked)
         Assert.All(ticked, Sub(x) Assert.True(x))
+        Assert.Contains(texts, Function(t) t.Contains("DBF-файл ОЭС успешно сформирован") AndAlso t.Contains("Обработано записей: " & ticked.Length))
+        ' The file's records (dBASE III, code page 866), each field by the name its header gives it.
+        Dim dbf = IO.File.ReadAllBytes(file)
+        Dim fields = Enumerable.Range(0, (BitConverter.ToUInt16(dbf, 8) - 33) \ 32).Select(Function(k) Tuple.Create(Text.Encoding.ASCII.GetString(dbf, 32 + 32 * k, 11).TrimEnd(ChrW(0)), CInt(dbf(48 + 32 * k)))).ToList()
+        Dim record = Function(n As Integer)
+                         Dim at = BitConverter.ToUInt16(dbf, 8) + n * BitConverter.ToUInt16(dbf, 10) + 1
+                         Dim values As New Dictionary(Of String, String)
+                         For Each f In fields
+                             values(f.Item1) = Text.Encoding.GetEncoding(866).GetString(dbf, at, f.Item2).Trim()
+                             at += f.Item2
+                         Next
+                         Return values
+                     End Function
+        Dim alpha = Enumerable.Range(0, BitConverter.ToInt32(dbf, 4)).Select(record).Where(Function(r) r("NAMEU3") = "Alpha Trading GmbH " & tag).ToList()
+        Assert.Equal(1, alpha.Count)
+        Assert.Contains("Альфа " & tag, alpha(0)("NAMEU0"))
+        Assert.Equal({Date.Today.ToString("yyyyMMdd"), "15000.00", "840", "0", "Berlin"}, {"DATA", "SUM", "CURREN", "B_RECIP", "AMR_G3"}.Select(Function(c) alpha(0)(c)))
+        Assert.Empty(notSent)
+        Assert.Equal({"ООО «Альфа " & tag & "»|15000|840|" & IO.Path.GetFileName(file), "Наименование Клиента Банка", "Имя файла"}, sent)
         IO.Directory.Delete(folder, True)
     End Sub
 
