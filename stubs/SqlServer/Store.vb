@@ -1312,6 +1312,16 @@ Public Class SqlStore
         Return res
     End Function
 
+    ''' <summary>The lists of a contract's and a credit's VBK: section/table of the file, the table that keeps them, its columns.</summary>
+    Private Shared ReadOnly VbkContractLists As Tuple(Of String, String, String)() = {Tuple.Create("R1/Table1", "XML_VBK_IN_PART", "D101 D102 D103 PRIZ_AFFILIATED=F103"), Tuple.Create("R1/Table3", "XML_VBK_PS_PEREVOD", "D111 D112 D113 D114"),
+                         Tuple.Create("R1/Table4", "XML_VBK_PS_MOD", "D115 D116 D117 D118 TIP"), Tuple.Create("R1/Razdel9", "XML_VBK_PS_THIRD_PARTY", "NAME=D120 INN=D121 KODS=D122"),
+                         Tuple.Create("R2/Table6", "XML_VBK_OPLATA", "D201 D202 D203 F203 D204 F204 D205 D206 D207 D208 D209 D210 D211 D212 ZARUBEZH_SCHET_NAMEB=F212 ZARUBEZH_SCHET_SWIFT=F213 ZARUBEZH_SCHET_N_SCHET=F214 D213 D214 D298 REGN0 DATE FIXPL"),
+                         Tuple.Create("R3/Table7", "XML_VBK_SPR_CONFIRM", "D301 D302 D303 D304 F304 D305 D306 D307 D308 D309 D310 D311 D312 D398 PR_265FZ SUM1_265FZ SUM1_N_265FZ SUM2_265FZ SUM2_N_265FZ REGN0 DATE N_RAZDEL_VBK='1'"),
+                         Tuple.Create("R3/Table71", "XML_VBK_SPR_CONFIRM2", "D341 D342 D343 D344 D345 D346 D347 D348 D349 D350 D351 D352 D397 PR_265FZ SUM1_265FZ SUM1_N_265FZ SUM2_265FZ SUM2_N_265FZ REGN0 DATE N_RAZDEL_VBK='2'"),
+                         Tuple.Create("R4/Table8", "XML_VBK_PS_IV_I_VBK", "D402 D403 D404 D405 D406 D407 D408 D499 REGN0 DATE"), Tuple.Create("R4/Table9", "XML_VBK_PS_IV_II_VBK", "D422 D423 D424 D425 D426 D427 D428 D429 REGN0 DATE")}
+    Private Shared ReadOnly VbkCreditLists As Tuple(Of String, String, String)() = {Tuple.Create("R1/Table1", "XML_VBK_IN_PART", "D101 D102 D103"), Tuple.Create("R1/Table3", "XML_VBK_TRANSH", "D113 D114 D115 D116 D117"),
+                       Tuple.Create("R1/Table8", "XML_VBK_GRAF_VOZVR", "D135 D136 D137 D138 D139 D140"), Tuple.Create("R1/Table9", "XML_VBK_ZAIM", "D142 D143 D144 D145")}
+
     ''' <summary>XML_VBK_LOAD_VBK_CONTRACT_181_..., _CREDIT_..., _138_...: an electronic VBK (@XML_VBK, its file @FILENAME of
     ''' @FILESIZE) pre-loaded as a row of XML_VBK: its UK, bank, resident and last registration record (closing date and
     ''' basis), of the act and kind the procedure's name says, loaded now, and the lists of the sections its name lists
@@ -1324,15 +1334,7 @@ Public Class SqlStore
         Dim text = Function(e As Xml.Linq.XElement, tag As String) If(e Is Nothing OrElse e.Element(tag) Is Nothing, "", e.Element(tag).Value.Trim())
         Dim contract = name.Contains("_CONTRACT_")
         Dim details As New List(Of Tuple(Of String, Dictionary(Of String, Object)))
-        Dim contractLists = {Tuple.Create("R1/Table1", "XML_VBK_IN_PART", "D101 D102 D103 PRIZ_AFFILIATED=F103"), Tuple.Create("R1/Table3", "XML_VBK_PS_PEREVOD", "D111 D112 D113 D114"),
-                             Tuple.Create("R1/Table4", "XML_VBK_PS_MOD", "D115 D116 D117 D118 TIP"), Tuple.Create("R1/Razdel9", "XML_VBK_PS_THIRD_PARTY", "NAME=D120 INN=D121 KODS=D122"),
-                             Tuple.Create("R2/Table6", "XML_VBK_OPLATA", "D201 D202 D203 F203 D204 F204 D205 D206 D207 D208 D209 D210 D211 D212 ZARUBEZH_SCHET_NAMEB=F212 ZARUBEZH_SCHET_SWIFT=F213 ZARUBEZH_SCHET_N_SCHET=F214 D213 D214 D298 REGN0 DATE FIXPL"),
-                             Tuple.Create("R3/Table7", "XML_VBK_SPR_CONFIRM", "D301 D302 D303 D304 F304 D305 D306 D307 D308 D309 D310 D311 D312 D398 PR_265FZ SUM1_265FZ SUM1_N_265FZ SUM2_265FZ SUM2_N_265FZ REGN0 DATE N_RAZDEL_VBK='1'"),
-                             Tuple.Create("R3/Table71", "XML_VBK_SPR_CONFIRM2", "D341 D342 D343 D344 D345 D346 D347 D348 D349 D350 D351 D352 D397 PR_265FZ SUM1_265FZ SUM1_N_265FZ SUM2_265FZ SUM2_N_265FZ REGN0 DATE N_RAZDEL_VBK='2'"),
-                             Tuple.Create("R4/Table8", "XML_VBK_PS_IV_I_VBK", "D402 D403 D404 D405 D406 D407 D408 D499 REGN0 DATE"), Tuple.Create("R4/Table9", "XML_VBK_PS_IV_II_VBK", "D422 D423 D424 D425 D426 D427 D428 D429 REGN0 DATE")}
-        Dim creditLists = {Tuple.Create("R1/Table1", "XML_VBK_IN_PART", "D101 D102 D103"), Tuple.Create("R1/Table3", "XML_VBK_TRANSH", "D113 D114 D115 D116 D117"),
-                           Tuple.Create("R1/Table8", "XML_VBK_GRAF_VOZVR", "D135 D136 D137 D138 D139 D140"), Tuple.Create("R1/Table9", "XML_VBK_ZAIM", "D142 D143 D144 D145")}
-        Dim lists = If(contract, contractLists, creditLists)
+        Dim lists = If(contract, VbkContractLists, VbkCreditLists)
         Try
             Dim root = Xml.Linq.XDocument.Parse(TdsType.ToText(passed("XML_VBK"))).Root
             Dim header = root.Element("THEADER"), r1 = root.Element("TBODY").Element("R1")
@@ -1381,7 +1383,7 @@ Public Class SqlStore
         row("XML_VBK_ID") = NextId(t, "XML_VBK_ID")
         AddRow("XML_VBK", t, row)
         ' The lists of a VBK deleted before under the same number go with it.
-        For Each listName In contractLists.Concat(creditLists).Select(Function(l) l.Item2).Distinct()
+        For Each listName In VbkContractLists.Concat(VbkCreditLists).Select(Function(l) l.Item2).Distinct()
             Dim old As Table = Nothing
             If tables.TryGetValue(listName, old) Then old.Rows.RemoveAll(Function(r) Normal(Cell(r, "XML_VBK_ID")) = Normal(row("XML_VBK_ID")))
         Next
@@ -1429,6 +1431,13 @@ Public Class SqlStore
                            New SqlArg With {.Name = "IS_CONTRACT", .Value = If(form = "F1_", 1, 0)}})
         End If
         If vbk Is Nothing Then Return name
+        ' A review's save (XML_VBK_UPDATE) sends the counterparties, transfers and modifications again in full, a contract's
+        ' or a credit's (the lists of a contract's section I tables): the VBK's earlier rows of them go first.
+        If name = "XML_VBK_UPDATE" Then
+            For Each list In VbkContractLists.Where(Function(l) l.Item1 Like "R1/Table*" AndAlso tables.ContainsKey(l.Item2))
+                tables(list.Item2).Rows.RemoveAll(Function(r) Normal(Cell(r, "XML_VBK_ID")) = Normal(Cell(vbk, "XML_VBK_ID")))
+            Next
+        End If
         Dim keep = Sub(c As String, v As Object)
                        vbk(c) = v
                        AddColumn(t, c)

@@ -14,7 +14,8 @@ Public Class Jobs16_VbkLoadTests
     ' period, documents of subsections III.I and III.II and section V. The same VBK under another number, loaded with
     ' «Загрузить» (pre-loaded in one step), and the first show each their two payments (section II) and documents of
     ' section III with the columns the review reads, and in both «Сохранить» and «Принять контракт на обслуживание»
-    ' go through (the acceptance opened on the review's opening and again on «Принять»).
+    ' go through (the acceptance opened on the review's opening and again on «Принять») without asking about a changed
+    ' kind of contract; saved twice so, each is read again with its counterparty and registration record once.
     <Fact>
     Public Sub LoadVbkWithoutTransaction_IsListedAndReviewed()
         Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "vbkctrl_" & Guid.NewGuid().ToString("N"))
@@ -52,8 +53,8 @@ Public Class Jobs16_VbkLoadTests
         Insert(db.ConnectionString(), "XML_VBK_LOAD_VBK_CONTRACT_181_R4_R3_R2_R1_EI", "@XML_VBK_ID", "@XML_VBK", xml.ToString().Replace(nPS, "26020003/2222/0000/1/1"),
                "@FILENAME", "VBK26020003_2222_0000_1_1.xml", "@FILESIZE", 1)
         Dim listed As DataGridViewRow = Nothing, loaded As Object = Nothing
-        Dim seen As New List(Of String), sections As New List(Of String)
-        Dim loadings = 0, reviews = 0, acceptances = 0
+        Dim seen As New List(Of String), sections As New List(Of String), saved As New List(Of String)
+        Dim loadings = 0, reviews = 0, acceptances = 0, ids As New List(Of Integer)
         Dim main = MainWindow()
         Try
             Using answers = New ModalAnswers() With {.Yes = True}
@@ -75,6 +76,7 @@ Public Class Jobs16_VbkLoadTests
                         seen.AddRange({"ACT", "O_CLOSE", "REG_NUM"}.Select(Function(c) listed.Cells(c).Value.ToString()))
                         For Each n In {nPS, nPS2}
                             f.gridVBK.SetCurrentRow(f.gridVBK.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("PASPORT").Value) = n).Index)
+                            ids.Add(CInt(f.gridVBK.CurrentRow.Cells("XML_VBK_ID").Value))
                             Run(f, "bAccept_Click")
                         Next
                     End Sub)
@@ -112,8 +114,15 @@ Public Class Jobs16_VbkLoadTests
                 Assert.Contains(answers.Texts, Function(t) t.Contains("Предварительная загрузка ВБК успешно выполнена."))
                 Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("Ошибка"))
                 Assert.True(2 = answers.Texts.Where(Function(t) t.Contains("Информация успешно сохранена.")).Count(), String.Join(" | ", answers.Texts))
+                Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("Код вида контракта был изменен"))
                 Assert.Equal(4, acceptances)
             End Using
+            ' Each VBK read again as the list opens its review.
+            For Each id In ids
+                Using again As New FrmXmlDoc_UKContract(id)
+                    saved.Add(again.gvIN_PART.RowCount & " " & again.gvPS_PEREVOD.RowCount)
+                End Using
+            Next
         Finally
             CloseMainWindow()
             IO.Directory.Delete(folder, True)
@@ -123,6 +132,7 @@ Public Class Jobs16_VbkLoadTests
         Dim reviewed = {"700.00 1/643 Commerzbank AG COBADEFF DE89370400440532013000 1 978", "800.50      ",
                         "ДТ-1    ", "ДТ-3 1/643 01 150.00 0", "ДТ-2 02 200.00 0"}
         Assert.Equal(reviewed.Concat(reviewed).ToArray(), sections.ToArray())
+        Assert.Equal({"1 1", "1 1"}, saved.ToArray())
     End Sub
 
     ' 16.11/16.12 A credit agreement's VBK (vbk_kr6) loaded section by section, and one pre-loaded: «Просмотр ВБК и
