@@ -51,7 +51,7 @@ Public Class GapsDbfTests
         Dim id As Integer
         Using con As New SqlClient.SqlConnection(db.ConnectionString())
             con.Open()
-            Dim cmd As New SqlClient.SqlCommand("EXECUTE ZAPROS_KFM_ALL_INSERT @RESIDENT_ID = 1, @NUMB_P = 7, @VO = '6001', @CURREN = '840', @SUM = 1500.25, @SUME = 1500.25, @DATA = @DATA, @PRIM = 'Оплата по контракту', @ZAPROS_KFM_ALL_ID = 0", con)
+            Dim cmd As New SqlClient.SqlCommand("EXECUTE ZAPROS_KFM_ALL_INSERT @BANK_ID = 1, @RESIDENT_ID = 1, @NUMB_P = 7, @VO = '6001', @CURREN = '840', @SUM = 1500.25, @SUME = 1500.25, @DATA = @DATA, @PRIM = 'Оплата по контракту', @ZAPROS_KFM_ALL_ID = 0", con)
             cmd.Parameters.AddWithValue("@DATA", #2024-01-10#)
             Using r = cmd.ExecuteReader()
                 r.Read()

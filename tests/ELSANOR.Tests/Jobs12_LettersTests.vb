@@ -109,12 +109,12 @@ Public Class Jobs12_LettersTests
     ' Уведомления о скором наступлении / о наступивших ожидаемых сроках give it in their table.
     <Fact>
     Public Sub UkLetters_FillTheirTableWithTheClientsUk()
-        ClientsWithUks("ООО «Сальдо»", #10/31/2026#)
-        Assert.Contains("|26030014/1481/0000/1/1|К-14|02.03.2026|840|", Letter(Of FrmUVED_SALDO)("ООО «Сальдо» 2"))
-        Assert.Contains("|26030014/1481/0000/1/1|10.03.2026|К-14|02.03.2026|840|", Letter(Of FrmUVED_ALL_ENDPS)("ООО «Сальдо» 2"))
-        Assert.Contains("|Номер УК: 26030014/1481/0000/1/1|Дата УК: 10.03.2026|Номер контракта: К-14|", Letter(Of FrmUVED_ENDPS)("ООО «Сальдо» 2"))
-        Assert.Contains("|Предполагаемая сумма нарушения|26030014/1481/0000/1/1|", Letter(Of FrmUVED_ALL_173_19_1)("ООО «Сальдо» 2"))
-        Assert.Contains("|Сумма нарушения|26030014/1481/0000/1/1|", Letter(Of FrmUVED_ALL_173_19_1_SROK)("ООО «Сальдо» 2"))
+        ClientsWithUks("ООО «Баланс»", #10/31/2026#)
+        Assert.Contains("|26030014/1481/0000/1/1|К-14|02.03.2026|840|", Letter(Of FrmUVED_SALDO)("ООО «Баланс» 2"))
+        Assert.Contains("|26030014/1481/0000/1/1|10.03.2026|К-14|02.03.2026|840|", Letter(Of FrmUVED_ALL_ENDPS)("ООО «Баланс» 2"))
+        Assert.Contains("|Номер УК: 26030014/1481/0000/1/1|Дата УК: 10.03.2026|Номер контракта: К-14|", Letter(Of FrmUVED_ENDPS)("ООО «Баланс» 2"))
+        Assert.Contains("|Предполагаемая сумма нарушения|26030014/1481/0000/1/1|", Letter(Of FrmUVED_ALL_173_19_1)("ООО «Баланс» 2"))
+        Assert.Contains("|Сумма нарушения|26030014/1481/0000/1/1|", Letter(Of FrmUVED_ALL_173_19_1_SROK)("ООО «Баланс» 2"))
     End Sub
 
     ' 12.19, 12.20 Уведомления о ДТ / о статистических формах, поступивших из ФТС России: with the clients' DT and forms
@@ -143,7 +143,7 @@ Public Class Jobs12_LettersTests
     ' the chosen one's notice.
     <Fact>
     Public Sub ViolationNotices_MakeTheChosenClientsNotice()
-        For Each client In {"ООО «Нарушитель»", "ООО «Нарушитель» 2"}
+        For Each client In {"ООО «Нарушение»", "ООО «Нарушение» 2"}
             ' The violation as its card (Frm4498U_ADD) saves it.
             Rows(db.ConnectionString(), "VIOLATIONS_INSERT", "@UID", BCCAS.Current.User.UID, "@YEAR", "2026", "@MONTH", "12", "@DECADE", 1,
                  "@RESIDENT_ID", SavedClient(db.ConnectionString(), client), "@DATE_VIOLATION", #12/4/2026#, "@KOD_VAL", "840", "@SUM_VIOLATION", 250D,
@@ -154,8 +154,8 @@ Public Class Jobs12_LettersTests
                          f.cmbMonth.SelectedIndex = 11
                          f.cmbDecade.SelectedIndex = 0
                      End Sub
-        Assert.Contains("|04.12.2026|840|250,00|", Letter("ООО «Нарушитель» 2", period))
-        Assert.Contains("|Месяц отчетного периода: Декабрь|Год отчетного периода: 2026|", Letter(Of FrmUVED_NO_VIOLATIONS)("ООО «Нарушитель»"))
+        Assert.Contains("|04.12.2026|840|250,00|", Letter("ООО «Нарушение» 2", period))
+        Assert.Contains("|Месяц отчетного периода: Декабрь|Год отчетного периода: 2026|", Letter(Of FrmUVED_NO_VIOLATIONS)("ООО «Нарушение»"))
     End Sub
 
 End Class
