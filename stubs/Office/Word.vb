@@ -625,9 +625,8 @@ Namespace WordAutomation
         Public Function Cell(ByVal Row As Integer, ByVal Column As Integer) As Cell
             Dim rows As List(Of W.TableRow) = Element.Elements(Of W.TableRow)().ToList()
             If Row < 1 OrElse Row > rows.Count Then Throw New COMException("Запрошенный элемент семейства не существует.", &H800A16A1)
-            Dim cells As List(Of W.TableCell) = rows(Row - 1).Elements(Of W.TableCell)().ToList()
-            If Column < 1 OrElse Column > cells.Count Then Throw New COMException("Запрошенный элемент семейства не существует.", &H800A16A1)
-            Return New Cell(cells(Column - 1))
+            Dim cells As New Cells(rows(Row - 1))
+            Return cells(Column)
         End Function
     End Class
 
