@@ -23,7 +23,8 @@ Public Class SqlStore
         Public Sets As New List(Of List(Of String))
         ''' <summary>Result columns given as NAME=COLUMN: the column of the table the name answers (NAME='text': that text).</summary>
         Public Aliases As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
-        ''' <summary>A later set written TABLE/COLUMN:first,...: the rows of TABLE whose COLUMN is that of a selected row.</summary>
+        ''' <summary>A later set written TABLE/COLUMN:first,...: the rows of TABLE whose COLUMN is that of a selected row; the first
+        ''' set written TABLE/COLUMN=OWN:first,...: the rows whose OWN is the COLUMN of a row of TABLE the passed parameters select.</summary>
         Public Links As New Dictionary(Of Integer, String())
         ''' <summary>What refuses a delete, in order (the fifth column): PR_CLOSE=code, TABLE=code or TABLE/COLUMN=code (Refused).</summary>
         Public Refusals As New List(Of String)
@@ -338,6 +339,14 @@ Public Class SqlStore
             Select Case verb
                 Case "SELECT", "SEL"
                     Dim rows = t.Rows.Where(Function(r) Matches(r, passed, t) AndAlso narrow(r)).ToList()
+                    ' (The receipts of a bank's archive, *_ARJ_FTS[_DETAILS]_KVIT_SELECT with @GTD_ARJ_BANK_ID / @STAT_ARJ_BANK_ID: those
+                    ' whose KVIT_FILENAME is a FILENAME of the archive's file list, *_ARJ_BANK_DETAILS.)
+                    If info.Links.ContainsKey(0) Then
+                        Dim within As Table = Nothing, by = info.Links(0)(1).Split("="c)
+                        If Not tables.TryGetValue(info.Links(0)(0), within) Then within = New Table()
+                        Dim inList = New HashSet(Of String)(within.Rows.Where(Function(x) Matches(x, passed, within)).Select(Function(x) Normal(Cell(x, by(0)))))
+                        rows.RemoveAll(Function(r) Not inList.Contains(Normal(Cell(r, by(1)))))
+                    End If
                     ' ZAIM_SELECT: a credit UK's loans are those its card keeps (UK_ZAIM), besides a passport's (ZAIM).
                     If name = "ZAIM_SELECT" AndAlso tables.ContainsKey("UK_ZAIM") Then rows.AddRange(tables("UK_ZAIM").Rows.Where(Function(r) Matches(r, passed, tables("UK_ZAIM")) AndAlso narrow(r)))
                     ' RESIDENTS_GROUP_SELECT_181 (the main window's groups) lists first the standard group «Все Клиенты Банка» (-1, no filter).

@@ -372,8 +372,15 @@ Public Class Jobs14_FtsTests
                 Assert.Contains(answers.Texts, Function(t) t.Contains("Изменения внесены в базу данных."))
             End Using
             ' «Повторная отправка»: the archive kept, chosen in its list of the bank's archives, is offered to have its
-            ' receipts restored into the receipts folder.
-            Dim receipts = NewFolder("kvit_")
+            ' receipts restored into the receipts folder; «Да» writes there the receipt of a DT's ES that Приём ЭС kept and
+            ' «Формирование архивных файлов» listed in this archive, not another kept receipt, and the grid lists it.
+            Dim receipts = NewFolder("kvit_"), listed As New List(Of String)
+            Dim kvit = "FT10702070_050124_" & tag & "0001_B_1000_0000_24" & (Date.Now.Ticks Mod 9000000000L + 1000000000L).ToString() & ".xml"
+            For Each name In {kvit, kvit.Replace(tag & "0001", tag & "0002")}
+                Dim es = Insert(db.ConnectionString(), "GTD_ARJ_FTS_DETAILS_INSERT", "@GTD_ARJ_FTS_DETAILS_ID", "@NFILE_ESDT", "D" & name.Substring(1), "@REZ_ESDT", "0")
+                Insert(db.ConnectionString(), "GTD_ARJ_FTS_DETAILS_UPDATE", "@RC", "@GTD_ARJ_FTS_DETAILS_ID", es, "@KVIT_FILEPATH", Path.Combine(Path.GetTempPath(), name), "@KVIT_FILENAME", name, "@KVIT", Text.Encoding.ASCII.GetBytes("<KVIT_ESDT_BNK/>" & ChrW(0)))
+            Next
+            Insert(db.ConnectionString(), "GTD_ARJ_BANK_DETAILS_INSERT", "@RC", "@GTD_ARJ_BANK_ID", kept, "@FILENAME", kvit)
             Using answers = New ModalAnswers().Answer(Of FrmGTD_ARJ_JOURNAL)(
                 Sub(f)
                     f.GridDoc.CurrentCell = f.GridDoc.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("FILE_ID").Value) = kept).Cells("ARJFILENAME")
@@ -382,10 +389,14 @@ Public Class Jobs14_FtsTests
                 Sub(f)
                     f.TbFilePathToKVIT.Text = receipts
                     f.cmbFileName.SelectedIndex = f.cmbFileName.FindStringExact("KESDT_1000_0000_20240105_" & tag & ".arj")
+                    listed.AddRange(f.GridDoc.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("FileName").Value)))
                 End Sub)
+                answers.Yes = True
                 Run(main, "MnuGTD_ARJ_JOURNAL_Click")
                 Assert.Contains(answers.Texts, Function(t) t.Contains("Вы действительно хотите выгрузить из базы данных квитанции в каталог: " & receipts))
             End Using
+            Assert.Equal({kvit}, Directory.GetFiles(receipts).Select(Function(x) Path.GetFileName(x)).ToArray())
+            Assert.Equal({kvit}, listed.ToArray())
         Finally
             CloseMainWindow()
         End Try
@@ -407,7 +418,15 @@ Public Class Jobs14_FtsTests
         Dim id = Insert(db.ConnectionString(), "STAT_ARJ_BANK_INSERT", "@STAT_ARJ_BANK_ID", "@ARJFILENAME", arj & ".arj", "@NUM_F", 1, "@DATE_F", Date.Today, "@STATUS_CHECK", 0)
         Dim notice = "UV" & arj & ".xml"
         File.WriteAllText(Path.Combine(uvDir, notice), "Архивный файл " & arj & ".arj" & vbCrLf & "Результат: принят" & vbCrLf, Text.Encoding.GetEncoding(1251))
-        Dim shown As String = Nothing, receipts = NewFolder("kvit_")
+        Dim shown As String = Nothing, receipts = NewFolder("kvit_"), listed As New List(Of String)
+        ' The receipt refusing an FTS archive that Приём ЭС kept, listed in this archive by «Формирование архивных файлов»;
+        ' another kept receipt, in no list of it.
+        Dim kvit = "ERESSF_1000_0000_" & (Date.Now.Ticks Mod 900000000000L + 100000000000L).ToString() & ".xml"
+        For Each name In {kvit, kvit.Replace("ERESSF_1000_", "ERESSF_1001_")}
+            Dim fts = Insert(db.ConnectionString(), "STAT_ARJ_FTS_INSERT", "@STAT_ARJ_FTS_ID", "@ARJ_BNK", name.Substring(2, 27) & ".arj", "@REZ_ARJ_BNK", "1")
+            Insert(db.ConnectionString(), "STAT_ARJ_FTS_UPDATE", "@RC", "@STAT_ARJ_FTS_ID", fts, "@KVIT_FILEPATH", Path.Combine(Path.GetTempPath(), name), "@KVIT_FILENAME", name, "@KVIT", Text.Encoding.ASCII.GetBytes("<KVIT_ESSF_ARJ/>"))
+        Next
+        Insert(db.ConnectionString(), "STAT_ARJ_BANK_DETAILS_INSERT", "@RC", "@STAT_ARJ_BANK_ID", id, "@FILENAME", kvit)
         Dim main = MainWindow()
         Dim kept = Common.gPathFromFTS_347PP_UVED
         Common.gPathFromFTS_347PP_UVED = uvDir
@@ -427,9 +446,11 @@ Public Class Jobs14_FtsTests
                 Sub(f)
                     f.TbFilePathToKVIT.Text = receipts
                     f.cmbFileName.SelectedIndex = f.cmbFileName.FindStringExact(arj & ".arj")
+                    listed.AddRange(f.GridDoc.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("FileName").Value)))
                 End Sub)
                 Run(main, "MnuFrmSTAT_ARJ_KVITOK_Click")
                 Assert.Contains(answers.Texts, Function(t) t.Contains("Приём уведомлений осуществлён успешно."))
+                answers.Yes = True
                 Run(main, "MnuSTAT_ARJ_JOURNAL_Click")
                 Assert.Contains(answers.Texts, Function(t) t.Contains("Вы действительно хотите выгрузить из базы данных квитанции в каталог: " & receipts))
             End Using
@@ -439,6 +460,9 @@ Public Class Jobs14_FtsTests
         End Try
         Assert.Equal("1", shown)
         Assert.Equal(notice, CStr(Rows(db.ConnectionString(), "STAT_ARJ_BANK_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("FILE_ID").ToString() = CStr(id))("KVIT_FILENAME")))
+        ' «Да» restores the archive's receipt into the receipts folder, and the grid lists it.
+        Assert.Equal({kvit}, Directory.GetFiles(receipts).Select(Function(x) Path.GetFileName(x)).ToArray())
+        Assert.Equal({kvit}, listed.ToArray())
     End Sub
 
     ' 14.7 Формирование архивных файлов (347-П): the form opens with the archive's number of the day, the next after the
