@@ -476,6 +476,7 @@ Public Class SqlStore
             If current IsNot Nothing AndAlso verb <> "SELECT" AndAlso verb <> "SEL" Then Audit(tableName, verb, current, passed)
             If name = "LOG_IN_OUT_SELECT" AndAlso res.Sets.Count > 0 Then CodeNames(res.Sets(0))
             If name = "XML_VBK_ZAPROS_DFMVK_SELECT" AndAlso selected IsNot Nothing Then VbkRequestArchiveStatus(res.Sets(0), selected, passed)
+            If name.StartsWith("PS_SELECT_UVED_SALDO") AndAlso selected IsNot Nothing Then UkSaldoLetters(name, res.Sets(0), selected, passed)
             If (name = "SPR_CONFIRM_SELECT_SPD" OrElse name = "SPR_VAL_OPR_SELECT_SVO" OrElse name = "SPR_CONFIRM_SELECT_HEADER_SPR") AndAlso res.Sets.Count > 0 Then OnePerCertificate(res.Sets(0), name.StartsWith("SPR_CONFIRM"))
             ' An electronic copy's NAME_PATH_URL, as its lists show it: the path or URL, else the name of the file kept here.
             If tableName = "GRAFIC_FILES" AndAlso res.Sets.Count > 0 Then
@@ -2284,6 +2285,29 @@ Public Class SqlStore
             Function(x) Normal(Value(x, key)) = Normal(Cell(r, key)) AndAlso (TypeOf calc Is DBNull OrElse TypeOf Cell(x, dated) Is DBNull OrElse TdsType.ToDate(Cell(x, dated)).Date <= TdsType.ToDate(calc).Date)).ToList()
     End Function
 
+    ''' <summary>The letters with the saldo of UK (12.14), of the UK @SALDO keeps (Filtered): PS_SELECT_UVED_SALDO_LIST_PS answers
+    ''' each UK's Settlement sums as of @D_CALC, SUM_ZACH the credits (G3), SUM_SPIS the debits (G4), SPR_CONFIRM_PLUS the PD that
+    ''' raise the saldo (G6 + G7), _MINUS those that lower it (G5 + G8), and SALDO; PS_SELECT_UVED_SALDO a row a client, COUNT_PS
+    ''' the UK of its letter, COUNT_PS_EQ_NULL / _GT_NULL / _LT_NULL those of a zero, positive, negative saldo.</summary>
+    Private Sub UkSaldoLetters(name As String, rs As ResultSet, selected As List(Of Dictionary(Of String, Object)), passed As Dictionary(Of String, Object))
+        Dim calc = If(passed.ContainsKey("D_CALC"), passed("D_CALC"), DBNull.Value)
+        Dim sums = selected.Select(Function(r) Settlement(r, "PS_ID", calc, False)).ToList()
+        Dim client = Function(i As Integer) Normal(Cell(selected(i), "RESIDENT_ID"))
+        For i = rs.Rows.Count - 1 To 0 Step -1
+            Dim s = sums(i), row = rs.Rows(i), at = i
+            Dim put = Sub(c As String, v As Object) row(rs.Columns.IndexOf(c)) = v
+            If name.EndsWith("_LIST_PS") Then
+                put("SUM_ZACH", s("SUM_OPL_G3")) : put("SUM_SPIS", s("SUM_OPL_G4")) : put("SALDO", s("SUM_SALDO"))
+                put("SPR_CONFIRM_PLUS", CDec(s("SUM_PD_G6")) + CDec(s("SUM_PD_G7"))) : put("SPR_CONFIRM_MINUS", CDec(s("SUM_PD_G5")) + CDec(s("SUM_PD_G8")))
+            ElseIf Enumerable.Range(0, i).Any(Function(j) client(j) = client(at)) Then
+                rs.Rows.RemoveAt(i)
+            Else
+                Dim signs = Enumerable.Range(0, sums.Count).Where(Function(j) client(j) = client(at)).Select(Function(j) Math.Sign(CDec(sums(j)("SUM_SALDO"))))
+                put("COUNT_PS", signs.Count()) : put("COUNT_PS_EQ_NULL", signs.Count(Function(x) x = 0)) : put("COUNT_PS_GT_NULL", signs.Count(Function(x) x > 0)) : put("COUNT_PS_LT_NULL", signs.Count(Function(x) x < 0))
+            End If
+        Next
+    End Sub
+
     ''' <summary>The graphs of a 173-FZ warning's «Подробности» (PRINT_WARN_PS_&lt;norm&gt;_G_&lt;graph&gt;_DETAILS) that list a UK's
     ''' payments (by DIRECTION) or PD (by PRIZ_POST), by their titles: the expected receipts (IV_I 4) the PD of the resident's
     ''' performance (1, 2); the expected repayment of an advance or a loan (IV_II 4, V_I 4) the debits (2, 9, 0); the sums credited
@@ -2920,6 +2944,20 @@ Public Class SqlStore
             Dim included = take("PR_TO_REPORT"), closed = take("PR_CLOSE")
             If included = "1" OrElse included = "2" Then rules.Add(Function(r) (TypeOf Value(r, "PR_IN") Is DBNull) = (included = "2"))
             If closed = "1" OrElse closed = "2" Then rules.Add(Function(r) has(r, "PR_CLOSE") = (closed = "2"))
+        End If
+        ' RESIDENTS_SELECT_UVED_NO_VIOLATIONS (12.18) leaves out the clients with a violation (VIOLATIONS) of the month @YEAR /
+        ' @MONTH sent: of the 4498-У period its card keeps (YEAR, MONTH), by which 12.17's list selects them.
+        If name = "RESIDENTS_SELECT_UVED_NO_VIOLATIONS" Then
+            Dim year = take("YEAR"), month = take("MONTH"), violations As Table = Nothing
+            Dim found = If(tables.TryGetValue("VIOLATIONS", violations), violations.Rows, New List(Of Dictionary(Of String, Object))).
+                Where(Function(v) Normal(Cell(v, "YEAR")) = year AndAlso Normal(Cell(v, "MONTH")) = month).Select(Function(v) Normal(Cell(v, "RESIDENT_ID"))).ToList()
+            rules.Add(Function(r) Not found.Contains(Normal(Cell(r, "RESIDENT_ID"))))
+        End If
+        ' The letters with the saldo of UK (12.14: PS_SELECT_UVED_SALDO, _LIST_PS) keep the UK whose saldo as of @D_CALC
+        ' (Settlement, 11.32's) is as @SALDO asks: 1 zero, 2 positive, 3 negative, 4 not zero (the window's «Ненулевое»); 0 any.
+        If name.StartsWith("PS_SELECT_UVED_SALDO") Then
+            Dim wanted = take("SALDO"), calc = If(passed.ContainsKey("D_CALC"), passed("D_CALC"), DBNull.Value)
+            If wanted IsNot Nothing AndAlso wanted <> "0" Then rules.Add(Function(r) {"1:0", "2:1", "3:-1", "4:1", "4:-1"}.Contains(wanted & ":" & Math.Sign(CDec(Settlement(r, "PS_ID", calc, False)("SUM_SALDO")))))
         End If
         ' The search (FIND_*) sends a date as @X and @X_END (the start day again when no range is shown; NULL: open): @X is
         ' the range's start, as @X_BEG.

@@ -21,18 +21,20 @@ Public Class Jobs12_LettersTests
     End Sub
 
     ''' <summary>Two clients as their card saves them, each with a contract ending at dEnd (with its counterparty) and a UK on
-    ''' it, as the contract and UK cards save them.</summary>
-    Private Sub ClientsWithUks(name As String, dEnd As Date)
+    ''' it, as the contract and UK cards save them; answers the UK (PS_ID) of each.</summary>
+    Private Function ClientsWithUks(name As String, dEnd As Date) As List(Of Integer)
+        Dim uks As New List(Of Integer)
         For Each client In {name, name & " 2"}
             Dim id = SavedClient(db.ConnectionString(), client)
             Dim partner = Insert(db.ConnectionString(), "IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", id, "@NAMEP", "Partner GmbH", "@KODS", "276", "@TYPE", "1")
             Dim contract = Rows(db.ConnectionString(), "DOGOVOR_INSERT", "@RESIDENT_ID", id, "@VID_KONTR", "1", "@PARTNER_ID", partner, "@N_KONTR", "К-" & client.Length,
                                 "@D_KONTR", #3/2/2026#, "@KVALK", "840", "@SUMK", 1000D, "@D_END", dEnd, "@UID", BCCAS.Current.User.UID,
                                 "@DOG_ID_ORIGINAL", 0, "@DOG_ID", 0, "@DOG_NPP", 0, "@RC", 0).Rows(0)
-            Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", id, "@NAMEB_OFORM", "АО «Банк»", "@D_PS", #3/10/2026#, "@N_PS", "2603" & client.Length.ToString("0000") & "/1481/0000/1/1",
-                   "@NAMER", client, "@DOG_ID", contract("DOG_ID"), "@DOG_NPP", contract("DOG_NPP"))
+            uks.Add(Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", id, "@NAMEB_OFORM", "АО «Банк»", "@D_PS", #3/10/2026#, "@N_PS", "2603" & client.Length.ToString("0000") & "/1481/0000/1/1",
+                           "@NAMER", client, "@DOG_ID", contract("DOG_ID"), "@DOG_NPP", contract("DOG_NPP")))
         Next
-    End Sub
+        Return uks
+    End Function
 
     ''' <summary>Opens the letter window T as its menu handler does past the licence check, chooses the client, «Выбрать»
     ''' (after setUp), chooses every row and «Сформировать» into a new letters folder (Word), answering its questions «Да».
@@ -105,12 +107,25 @@ Public Class Jobs12_LettersTests
     End Sub
 
     ' 12.14, 12.16 Письма с сальдо по УК, с информацией об истекших УК: the Word table's line of tags (found by the row's
-    ' text) is filled with the client's UK; 12.15 Письма с информацией об истекшем УК fills its tags with it; 12.21, 12.22
-    ' Уведомления о скором наступлении / о наступивших ожидаемых сроках give it in their table.
+    ' text) is filled with the client's UK, 12.14's with its credits, debits, PD plus and minus and saldo as of today
+    ' (600 - 250 + 100 - 50), and «Сальдо: Нулевое» leaves it out; 12.15 Письма с информацией об истекшем УК fills its
+    ' tags with it; 12.21, 12.22 Уведомления о скором наступлении / о наступивших ожидаемых сроках give it in their table.
     <Fact>
     Public Sub UkLetters_FillTheirTableWithTheClientsUk()
-        ClientsWithUks("ООО «Баланс»", #10/31/2026#)
-        Assert.Contains("|26030014/1481/0000/1/1|К-14|02.03.2026|840|", Letter(Of FrmUVED_SALDO)("ООО «Баланс» 2"))
+        Dim uk = ClientsWithUks("ООО «Баланс»", #10/31/2026#)(1), client = CInt(Rows(db.ConnectionString(), "UK_SELECT", "@PS_ID", uk).Rows(0)("RESIDENT_ID"))
+        ' The UK's payments as their card (FrmOplataD) saves them and PD as theirs (FrmPDD).
+        For Each p In {Tuple.Create("1", 600D), Tuple.Create("2", 250D)}
+            Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@PS_ID", uk, "@NPP", 1, "@DIRECTION", p.Item1, "@KODOP", "10100", "@VALP", "840", "@SUMP", p.Item2,
+                   "@VALK", "840", "@SUMK", p.Item2, "@D_PLAT", #12/4/2026#, "@N_PLAT", "ПП-" & p.Item1, "@D_REFER", #12/4/2026#, "@N_REFER", "SALDO-" & p.Item1, "@PRIZ_138", "2", "@UID", BCCAS.Current.User.UID)
+        Next
+        For Each p In {Tuple.Create("4", 100D), Tuple.Create("1", 50D)}
+            Rows(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@RESIDENT_ID", client, "@PS_ID", uk, "@N_GTD", "SALDO-" & p.Item1, "@KODD", "01_3", "@DIRECTION", "2", "@D_PRED", #12/5/2026#,
+                 "@D_DOC", #12/4/2026#, "@SUMP", p.Item2, "@VALP", "840", "@VALK", "840", "@SUMK", p.Item2, "@PRIZ_138", "2", "@PRIZ_POST", p.Item1, "@UID", BCCAS.Current.User.UID, "@PD_ID", 0, "@RC", 0)
+        Next
+        Dim saldo = Letter(Of FrmUVED_SALDO)("ООО «Баланс» 2")
+        Assert.Contains("|26030014/1481/0000/1/1|К-14|02.03.2026|840|", saldo)
+        Assert.Contains("|31.10.2026|600,00|250,00|100,00|50,00|400,00|", saldo)
+        Assert.Empty(MakeLetters(Of FrmUVED_SALDO)("ООО «Баланс» 2", Sub(f) f.rbtnNull.Checked = True).Letters)
         Assert.Contains("|26030014/1481/0000/1/1|10.03.2026|К-14|02.03.2026|840|", Letter(Of FrmUVED_ALL_ENDPS)("ООО «Баланс» 2"))
         Assert.Contains("|Номер УК: 26030014/1481/0000/1/1|Дата УК: 10.03.2026|Номер контракта: К-14|", Letter(Of FrmUVED_ENDPS)("ООО «Баланс» 2"))
         Assert.Contains("|Предполагаемая сумма нарушения|26030014/1481/0000/1/1|", Letter(Of FrmUVED_ALL_173_19_1)("ООО «Баланс» 2"))
@@ -139,8 +154,8 @@ Public Class Jobs12_LettersTests
     End Sub
 
     ' 12.17 Уведомления о выявленных нарушениях: the chosen client's violation of the period chosen fills the table; 12.18
-    ' Уведомления об отсутствии нарушений lists the clients (its flag «residents included» @PR_REZ filters none) and makes
-    ' the chosen one's notice.
+    ' Уведомления об отсутствии нарушений lists the clients (its flag «residents included» @PR_REZ filters none) without a
+    ' violation of the month chosen and makes the chosen one's notice; a client with one is not listed.
     <Fact>
     Public Sub ViolationNotices_MakeTheChosenClientsNotice()
         For Each client In {"ООО «Нарушение»", "ООО «Нарушение» 2"}
@@ -155,7 +170,13 @@ Public Class Jobs12_LettersTests
                          f.cmbDecade.SelectedIndex = 0
                      End Sub
         Assert.Contains("|04.12.2026|840|250,00|", Letter("ООО «Нарушение» 2", period))
-        Assert.Contains("|Месяц отчетного периода: Декабрь|Год отчетного периода: 2026|", Letter(Of FrmUVED_NO_VIOLATIONS)("ООО «Нарушение»"))
+        SavedClient(db.ConnectionString(), "ООО «Без нарушений»")
+        Dim month = Sub(f As FrmUVED_NO_VIOLATIONS)
+                        f.cmbYear.Text = "2026"
+                        f.cmbMonth.SelectedIndex = 11
+                    End Sub
+        Assert.Contains("|Месяц отчетного периода: Декабрь|Год отчетного периода: 2026|", Letter("ООО «Без нарушений»", month))
+        Assert.Empty(MakeLetters("ООО «Нарушение»", month).Letters)
     End Sub
 
 End Class
