@@ -136,7 +136,6 @@ Public Class SqlStore
             If name = "PS_ALL_PEREOF" Then Return ChangeUk(args)
             If name = "XML_VBK_MOVE_SELECT" Then Return VbkToMove(args)
             If name = "XML_VBK_CONTRACT_IMPORT" OrElse name = "XML_VBK_CREDIT_IMPORT" Then Return ImportVbk(args)
-            If name = "GTD_INSERT" Then Return GtdInsert(args)
             If name = "U172_INFO_CHECK_COMPLIANCE" Then Return GasPaymentCheck(args)
             If name = "SPR_SELECT_BY_RESIDENT_ID" Then Return CertificatesOf(args)
             If name.EndsWith("_CLEAR") Then Return Cleared(name.Substring(0, name.Length - "_CLEAR".Length), args)
@@ -174,12 +173,13 @@ Public Class SqlStore
             If name = "F664_4_CALC_R1" Then FixedReport(args) : PeriodSectionI(args, True)
             If name.EndsWith("_FILL_PREVIOUS") Then Return FilledFromPrevious(name.Substring(0, name.Length - "_FILL_PREVIOUS".Length), args)
             If name = "F664_PERIOD_TUNER_SELECT_PREV" Then Return EarlierPeriods(args)
-            ' A VBK logged as sent to the Bank of Russia is stamped with the time it was logged, a statistical form received
-            ' (STAT_INSERT) or a record received from the client bank (*_LOAD_SELNEZO) with the time it is stored (D_LOAD).
+            ' A VBK logged as sent to the Bank of Russia is stamped with the time it was logged, a statistical form or DT received
+            ' from the FTS (STAT_INSERT, GTD_INSERT) or a record received from the client bank (*_LOAD_SELNEZO) with the time it is stored (D_LOAD).
             ' A notice logged in a journal of letters and notices (UVED_*_LOG_INSERT) is stamped with the time it is made when its generator passes none.
             If name.StartsWith("UVED_") AndAlso name.EndsWith("_LOG_INSERT") AndAlso Not args.Any(Function(a) a.Name.Equals("DATE_MAKE", StringComparison.OrdinalIgnoreCase)) Then args.Add(New SqlArg With {.Name = "DATE_MAKE", .Value = Now})
-            Dim stamp = If(name = "SEND_LOG_VBK_4212U_INSERT", "D_SEND", If(name = "STAT_INSERT" OrElse received, "D_LOAD", Nothing))
+            Dim stamp = If(name = "SEND_LOG_VBK_4212U_INSERT", "D_SEND", If(name = "STAT_INSERT" OrElse name = "GTD_INSERT" OrElse received, "D_LOAD", Nothing))
             If stamp IsNot Nothing AndAlso Not args.Any(Function(a) a.Name.Equals(stamp, StringComparison.OrdinalIgnoreCase)) Then args.Add(New SqlArg With {.Name = stamp, .Value = Now})
+            If name = "GTD_INSERT" Then Return GtdInsert(args)
             If name.StartsWith("XML_VBK_") AndAlso Not name.StartsWith("XML_VBK_ZAPROS") AndAlso (name.EndsWith("_INSERT") OrElse name = "XML_VBK_UPDATE") Then name = VbkSections(name, args)
             Dim formed = FormedReport(name, args)
             If formed IsNot Nothing Then Return formed
@@ -2931,8 +2931,11 @@ Public Class SqlStore
         End If
         ' The ranges X_BEG..X_END and X_S..X_PO and the lists X_LIST, also of the mass windows' lists: PS_SELECT_FOR_CLOSE's UK
         ' numbers @N_PS_S..@N_PS_PO (16.3), PD_SELECT_FOR_SET_*'s PD dates @D_DOC_BEG..@D_DOC_END (16.6), the 173-FZ warnings'
-        ' @DAYS_BEFORE_S..@DAYS_BEFORE_PO. A text bound is its value's start (a UK number's first eight digits).
-        If joinedReport OrElse name.StartsWith("OPLATA_SELECT") OrElse (name.StartsWith("UVED_") AndAlso name.EndsWith("_LOG_SELECT")) OrElse name = "SPR_SELECT_BY_RESIDENT_ID" OrElse
+        ' @DAYS_BEFORE_S..@DAYS_BEFORE_PO, the FTS lists' (GTD_ and STAT_SELECT_FOR_REPORT, 11.30, 14.9) «Дата загрузки информации
+        ' из ФТС» @D_LOAD_BEG..@D_LOAD_END and «Дата ДТ» @D_DT_BEG..@D_DT_END («Дата статистической формы» @D_SF_*), read as the
+        ' row answers them. A text bound is its value's start (a UK number's first eight digits).
+        Dim fromFts = name.EndsWith("_SELECT_FOR_REPORT")
+        If joinedReport OrElse fromFts OrElse name.StartsWith("OPLATA_SELECT") OrElse (name.StartsWith("UVED_") AndAlso name.EndsWith("_LOG_SELECT")) OrElse name = "SPR_SELECT_BY_RESIDENT_ID" OrElse
            name.StartsWith("PS_SELECT_FOR_") OrElse name.StartsWith("PD_SELECT_FOR_") Then
             For Each k In passed.Keys.Where(Function(x) x.EndsWith("_BEG") OrElse x.EndsWith("_END") OrElse x.EndsWith("_LIST") OrElse x.EndsWith("_S") OrElse x.EndsWith("_PO")).ToList()
                 Dim bound = passed(k), column = k.Substring(0, k.LastIndexOf("_"c))
@@ -2944,7 +2947,7 @@ Public Class SqlStore
                 Else
                     Dim upper = k.EndsWith("_END") OrElse k.EndsWith("_PO")
                     rules.Add(Function(r)
-                                  Dim v = If(joinedReport, Value(r, column), Cell(r, column))
+                                  Dim v = If(joinedReport OrElse fromFts, Value(r, column), Cell(r, column))
                                   If TypeOf v Is DBNull Then Return False
                                   Dim c = If(TypeOf bound Is Date OrElse TypeOf v Is Date, TdsType.ToDate(v).Date.CompareTo(TdsType.ToDate(bound).Date),
                                              If(Decimal.TryParse(TdsType.ToText(v), NumberStyles.Float, CultureInfo.InvariantCulture, Nothing), Amount(v).CompareTo(Amount(bound)), String.CompareOrdinal(Left(Normal(v), Normal(bound).Length), Normal(bound))))
@@ -3106,6 +3109,10 @@ Public Class SqlStore
             Case "N_ACCEPT_AKT", "D_ACCEPT_AKT", "N_PUNKT", "NPA"
                 ' A violation's norm, by its type (TYPES_VIOLATIONS).
                 If r.ContainsKey("VIOLATION_TYPE") AndAlso Not r.ContainsKey(column) Then Return Lookup("TYPES_VIOLATIONS", "VIOLATION_TYPE", Cell(r, "VIOLATION_TYPE"), If(column.ToUpperInvariant() = "NPA", "NAME_REGULATORY_ACT", column))
+            Case "D_DT", "D_SF"
+                ' A DT's (statistical form's) date, the FTS lists' «Дата ДТ»: its number's middle part (ND, REGNUM: ddMMyy), as its PD keeps it.
+                Dim d As Date, number = TdsType.ToText(Cell(r, If(column.ToUpperInvariant() = "D_DT", "ND", "REGNUM"))).Split("/"c)
+                If number.Length > 1 AndAlso Date.TryParseExact(number(1), "ddMMyy", CultureInfo.InvariantCulture, DateTimeStyles.None, d) Then Return d
             Case "SPR_CONFIRM_PD_ID"
                 ' A statistical form's PD (STAT_SELECT_FOR_REPORT): the PD that keeps the form's STAT_ID; a DT's (GTD_SELECT_FOR_REPORT) so its GTD_ID.
                 If r.ContainsKey("STAT_ID") Then Return Lookup("SPR_CONFIRM", "STAT_ID", Cell(r, "STAT_ID"), "PD_ID")

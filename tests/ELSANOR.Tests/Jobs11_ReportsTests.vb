@@ -514,22 +514,19 @@ Public Class Jobs11_ReportsTests
         Assert.Contains("EXP-77", text)
     End Sub
 
-    ' 11.30 Electronic messages with DT received from FTS: the bank's DT fill the list, which goes to Excel with the DT's
-    ' UK number; «Перейти к просмотру ПД» opens the PD the DT made.
+    ' 11.30 Electronic messages with DT received from FTS: the bank's DT fill the list, each with the day it was loaded, which
+    ' goes to Excel with the DT's UK number; «Перейти к просмотру ПД» opens the PD the DT made. A load period or DT dates of
+    ' 2025 list none of it.
     <Fact>
     Public Sub DTFromFTS_ListsTheDeclarations()
-        Dim client = SavedClient("ООО «ФТС»")
         ' The UK the DT names (N_PC), on the client's contract, as their cards save them: the DT is the client's.
-        Dim contract = Saved("DOGOVOR_INSERT", "@RESIDENT_ID", client, "@VID_KONTR", "1", "@PARTNER_ID", Partner(client, "Supplier GmbH"), "@N_KONTR", "IMP-55",
-                             "@D_KONTR", #1/10/2024#, "@KVALK", "840", "@SUMK", 5000D, "@D_END", #12/31/2025#, "@UID", BCCAS.Current.User.UID,
-                             "@DOG_ID_ORIGINAL", 0, "@DOG_ID", 0, "@DOG_NPP", 0, "@RC", 0)
-        Dim uk = Insert("UK_INSERT", "@PS_ID", "@RESIDENT_ID", client, "@NAMEB_OFORM", "АО «Банк»", "@D_PS", #5/1/2024#, "@N_PS", "24050555/1000/0000/1/1",
-                        "@DOG_ID", contract("DOG_ID"), "@DOG_NPP", contract("DOG_NPP"))
+        Dim made = ClientWithUK("ООО «ФТС»", "IMP-55", "24050555/1000/0000/1/1")
+        Dim client = made(0), uk = made(3)
         Saved("GTD_INSERT", "@GTD_ID", "2", "@ND", "10702010/050524/0000555", "@N_PC", "24050555/1000/0000/1/1", "@UID", BCCAS.Current.User.UID, "@RESIDENT_ID", 0, "@PS_ID", 0, "@RC", 0)
         ' The PD as the FTS loader (FrmGTD_ES, SPR_CONFIRM_INSERT_FROM_GTD) makes it from the DT for its UK.
         Insert("SPR_CONFIRM_INSERT_FROM_GTD", "@PD_ID", "@RESIDENT_ID", client, "@PS_ID", uk, "@GTD_ID", "2", "@ND", "10702010/050524/0000555", "@N_PC", "24050555/1000/0000/1/1",
                "@G011", "ИМ", "@G0121", "40", "@G221", "USD", "@G222", 1000D, "@UID", BCCAS.Current.User.UID, "@PD_VBK_ID", 0, "@PD_NEW_ID", 0)
-        Dim canShow As Boolean, shown As String = Nothing
+        Dim canShow As Boolean, shown As String = Nothing, loaded As String = Nothing, in2025 As New List(Of String)
         Dim main = Jobs.MainWindow()
         Try
             Using answers = New ModalAnswers().Answer(Of FrmPDD)(
@@ -537,16 +534,24 @@ Public Class Jobs11_ReportsTests
                 Sub(f)
                     f.btnPrint.PerformClick()
                     f.gridDT.CurrentCell = f.gridDT.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ND").FormattedValue) = "10702010/050524/0000555").Cells("ND")
+                    loaded = CStr(f.gridDT.CurrentRow.Cells("D_LOAD").FormattedValue)
                     canShow = f.btnShowPD.Enabled
                     f.btnShowPD.PerformClick()
+                    For Each period In {New String() {"01.01.2025", "31.12.2025", "", ""}, New String() {"", "", "01.01.2025", "31.12.2025"}}
+                        f.tbD_LOAD_BEG.Text = period(0) : f.tbD_LOAD_END.Text = period(1) : f.tbD_DT_BEG.Text = period(2) : f.tbD_DT_END.Text = period(3)
+                        f.btnPrint.PerformClick()
+                        in2025.AddRange(f.gridDT.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("ND").FormattedValue)))
+                    Next
                 End Sub)
                 Jobs.Run(main, "mnuDT_REPORTfromFTSMnu_Click")
             End Using
         Finally
             CloseMainWindow()
         End Try
+        Assert.Equal(Date.Today.ToString("dd.MM.yyyy"), loaded)
         Assert.True(canShow)
         Assert.Equal("10702010/050524/0000555 05.05.2024 840 1000", shown)
+        Assert.DoesNotContain("10702010/050524/0000555", in2025)
         Dim before = Directory.GetFiles(Path.GetTempPath(), "Книга*.xlsx").ToList()
         Dim form As New FrmDT_LOAD_REPORT()
         Run(form, Sub()

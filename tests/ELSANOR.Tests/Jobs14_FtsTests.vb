@@ -502,7 +502,7 @@ Public Class Jobs14_FtsTests
 
     ' 14.9 Список принятых из ФТС России ЭС со статистическими формами: the forms received by 14.7 (their time of
     ' correction UPD_SF as the message gives it) are listed for the client of their UK, with the day they were loaded and
-    ' «Перейти к просмотру ПД» open for the PD they made, and unloaded to Excel.
+    ' «Перейти к просмотру ПД» open for the PD they made, and unloaded to Excel; a load period or form dates of 2025 list none of them.
     <Fact>
     Public Sub StatFormsList_ListsAndUnloadsToExcel()
         ReadBCCASSET()
@@ -518,7 +518,7 @@ Public Class Jobs14_FtsTests
         StatEs(esDir, nEs, "1000", nPc)
         Dim regnum = "10702070/" & Date.Today.AddDays(-3).ToString("ddMMyy") & "/" & (nEs Mod 10000000).ToString("0000000")
         Dim listed As New List(Of String)
-        Dim loaded As String = Nothing, canShow As Boolean, shown As String = Nothing
+        Dim loaded As String = Nothing, canShow As Boolean, shown As String = Nothing, in2025 As New List(Of String)
         Dim before = Directory.GetFiles(Path.GetTempPath(), "Книга*.xlsx").ToList()
         Dim main = MainWindow()
         Dim kept = {Common.gPathFromFTS_347PP_EM, Common.gPathToFTS_347PP_KVIT, Common.gPathProtokol}
@@ -549,6 +549,11 @@ Public Class Jobs14_FtsTests
                     canShow = f.btnShowPD.Enabled
                     f.btnShowPD.PerformClick()
                     f.btnExcel.PerformClick()
+                    For Each period In {New String() {"01.01.2025", "31.12.2025", "", ""}, New String() {"", "", "01.01.2025", "31.12.2025"}}
+                        f.tbD_LOAD_BEG.Text = period(0) : f.tbD_LOAD_END.Text = period(1) : f.tbD_SF_BEG.Text = period(2) : f.tbD_SF_END.Text = period(3)
+                        f.btnPrint.PerformClick()
+                        in2025.AddRange(f.gridSF.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("REGNUM").FormattedValue)))
+                    Next
                 End Sub)
                 Run(main, "mnuSF_REPORTfromFTSMnu_Click")
             End Using
@@ -563,6 +568,7 @@ Public Class Jobs14_FtsTests
         Assert.Equal(Date.Today.ToString("dd.MM.yyyy"), loaded)
         Assert.True(canShow)
         Assert.Equal(String.Join(" ", regnum, Date.Today.AddDays(-3).ToString("dd.MM.yyyy"), "22_3", "840", "500,00"), shown)
+        Assert.DoesNotContain(regnum, in2025)
         Dim written = Directory.GetFiles(Path.GetTempPath(), "Книга*.xlsx").Except(before).Where(
             Function(f)
                 Using book As New ClosedXML.Excel.XLWorkbook(f)
