@@ -2851,6 +2851,28 @@ Public Class SqlStore
             If user IsNot Nothing Then rules.Add(Function(r) Normal(Computed("UID_NAME", r)) = user)
             If till IsNot Nothing Then passed("DATE_MAKE_END") = TdsType.ToDate(till).AddDays(-1)
         End If
+        ' The notices of payments (OPLATA_SELECT_UVED_*, 12.10-12.13): the roubles' (_RUB) of payments in roubles (VALP 643), the
+        ' currency ones (_VAL) of the others; «Только платежи без идентификации на УК» (@FLAG_NO_PS 1) those without a UK, «… с
+        ' кодом вида валютной операции '00000'» (@FLAG_NO_KODOP 1) those of that code, «… на сумму равную или превышающую 6 000 000
+        ' рублей» (@FLAG_MORE_6M 1) those so; @STATUS_UVED 1 those not in the window's journal (UVED_*_LOG, by OPL_ID), 2 those in it.
+        If name.StartsWith("OPLATA_SELECT_UVED_") Then
+            rules.Add(Function(r) (Normal(Cell(r, "VALP")) = "643") = name.Contains("_RUB"))
+            If take("FLAG_NO_PS") = "1" Then rules.Add(Function(r) Not has(r, "PS_ID"))
+            If take("FLAG_NO_KODOP") = "1" Then rules.Add(Function(r) TdsType.ToText(Cell(r, "KODOP")).Trim() = "00000")
+            If take("FLAG_MORE_6M") = "1" Then rules.Add(Function(r) Amount(Cell(r, "SUMP")) >= 6000000D)
+            Dim status = take("STATUS_UVED"), journal As Table = Nothing
+            If status = "1" OrElse status = "2" Then
+                Dim logged = New HashSet(Of String)(If(tables.TryGetValue(name.Replace("OPLATA_SELECT_", "").Replace("_FOR_RESIDENT", "") & "_LOG", journal), journal.Rows,
+                                                       New List(Of Dictionary(Of String, Object))).Select(Function(x) Normal(Cell(x, "OPL_ID"))))
+                rules.Add(Function(r) logged.Contains(Normal(Cell(r, "OPL_ID"))) = (status = "2"))
+            End If
+        End If
+        ' The letter windows' «Настройка» (FrmUVED_TunerRekvResident) sends @PR_REZ / @PR_NOTREZ and @TYPE_B, _F, _I, _P, _U: 0
+        ' leaves out the clients (the row's RESIDENT_ID) that are residents (PR_REZ R) / non-residents (N) / of that TYPE.
+        If passed.ContainsKey("PR_NOTREZ") Then
+            Dim off = {"PR_REZ:PR_REZ:R", "PR_NOTREZ:PR_REZ:N"}.Concat("BFIPU".Select(Function(c) "TYPE_" & c & ":TYPE:" & c)).Select(Function(f) f.Split(":"c)).Where(Function(f) take(f(0)) = "0").ToList()
+            If off.Count > 0 Then rules.Add(Function(r) Not off.Any(Function(f) Normal(Lookup("RESIDENTS", "RESIDENT_ID", Cell(r, "RESIDENT_ID"), f(1))) = f(2)))
+        End If
         ' An archive journal's status filter (@PR_KVITOK, the 4498-У journal's @KVIT_REZ_ARH) keeps the rows the journal names
         ' alike (StatusNames: no status and 0 are both «Отправлен»).
         For Each entry In StatusNames.Where(Function(x) Not x.Key.Contains(" ") AndAlso procs.ContainsKey(name) AndAlso procs(name).Sets.Count > 0 AndAlso procs(name).Sets(0).Contains(x.Key))

@@ -12,11 +12,16 @@ Public Class Jobs12_LettersTests
         Me.db = db
     End Sub
 
-    ''' <summary>Two clients as their card saves them, each with a payment of 04.12.2026 as the payment card saves it.</summary>
+    ''' <summary>Two clients as their card saves them, each with a payment of 04.12.2026 (code '00000', on no UK) as the payment
+    ''' card saves it; the second also with those the notices' default filters leave out: in the other currency (RUB / USD), of
+    ''' another code, on a UK.</summary>
     Private Sub ClientsWithPayments(name As String, valp As String)
         For Each client In {name, name & " 2"}
-            Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", SavedClient(db.ConnectionString(), client), "@NPP", 1, "@DIRECTION", 1,
-                   "@KODOP", "10100", "@VALP", valp, "@SUMP", 1500D, "@D_REFER", #12/4/2026#, "@N_REFER", "REF-" & client.Length, "@N_PLAT", "77", "@PRIZ_138", "2")
+            Dim id = SavedClient(db.ConnectionString(), client)
+            Dim payment = Sub(npp As Integer, v As String, kodop As String, uk As Object) Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", id, "@NPP", npp, "@DIRECTION", 1,
+                   "@KODOP", kodop, "@VALP", v, "@SUMP", 1500D, "@D_REFER", #12/4/2026#, "@N_REFER", "REF-" & client.Length, "@N_PLAT", "77", "@PRIZ_138", "2", "@PS_ID", uk)
+            payment(1, valp, "00000", DBNull.Value)
+            If client <> name Then payment(2, If(valp = "643", "840", "643"), "00000", DBNull.Value) : payment(3, valp, "10100", DBNull.Value) : payment(4, valp, "00000", UkOf(id, client, 80 + client.Length, #10/31/2026#))
         Next
     End Sub
 
@@ -24,19 +29,25 @@ Public Class Jobs12_LettersTests
     ''' it, as the contract and UK cards save them.</summary>
     Private Sub ClientsWithUks(name As String, dEnd As Date)
         For Each client In {name, name & " 2"}
-            Dim id = SavedClient(db.ConnectionString(), client)
-            Dim partner = Insert(db.ConnectionString(), "IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", id, "@NAMEP", "Partner GmbH", "@KODS", "276", "@TYPE", "1")
-            Dim contract = Rows(db.ConnectionString(), "DOGOVOR_INSERT", "@RESIDENT_ID", id, "@VID_KONTR", "1", "@PARTNER_ID", partner, "@N_KONTR", "К-" & client.Length,
-                                "@D_KONTR", #3/2/2026#, "@KVALK", "840", "@SUMK", 1000D, "@D_END", dEnd, "@UID", BCCAS.Current.User.UID,
-                                "@DOG_ID_ORIGINAL", 0, "@DOG_ID", 0, "@DOG_NPP", 0, "@RC", 0).Rows(0)
-            Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", id, "@NAMEB_OFORM", "АО «Банк»", "@D_PS", #3/10/2026#, "@N_PS", "2603" & client.Length.ToString("0000") & "/1481/0000/1/1",
-                   "@NAMER", client, "@DOG_ID", contract("DOG_ID"), "@DOG_NPP", contract("DOG_NPP"))
+            UkOf(SavedClient(db.ConnectionString(), client), client, client.Length, dEnd)
         Next
     End Sub
 
-    ''' <summary>Opens the letter window T as its menu handler does past the licence check, chooses the client, «Выбрать»
-    ''' (after setUp), chooses every row and «Сформировать» into a new letters folder (Word), answering its questions «Да».
-    ''' Answers the messages shown and the text of each letter written, its paragraphs (and table cells) joined by «|».</summary>
+    ''' <summary>The client's contract ending at dEnd (with its counterparty) and a UK on it, numbered by number, as the contract
+    ''' and UK cards save them: the UK's PS_ID.</summary>
+    Private Function UkOf(id As Integer, client As String, number As Integer, dEnd As Date) As Integer
+        Dim partner = Insert(db.ConnectionString(), "IN_PART_INSERT", "@PARTNER_ID", "@RESIDENT_ID", id, "@NAMEP", "Partner GmbH", "@KODS", "276", "@TYPE", "1")
+        Dim contract = Rows(db.ConnectionString(), "DOGOVOR_INSERT", "@RESIDENT_ID", id, "@VID_KONTR", "1", "@PARTNER_ID", partner, "@N_KONTR", "К-" & number,
+                            "@D_KONTR", #3/2/2026#, "@KVALK", "840", "@SUMK", 1000D, "@D_END", dEnd, "@UID", BCCAS.Current.User.UID,
+                            "@DOG_ID_ORIGINAL", 0, "@DOG_ID", 0, "@DOG_NPP", 0, "@RC", 0).Rows(0)
+        Return Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", id, "@NAMEB_OFORM", "АО «Банк»", "@D_PS", #3/10/2026#, "@N_PS", "2603" & number.ToString("0000") & "/1481/0000/1/1",
+               "@NAMER", client, "@DOG_ID", contract("DOG_ID"), "@DOG_NPP", contract("DOG_NPP"))
+    End Function
+
+    ''' <summary>Opens the letter window T as its menu handler does past the licence check, chooses the client, to file only
+    ''' (not logged), «Выбрать» (after setUp), chooses every row and «Сформировать» into a new letters folder (Word),
+    ''' answering its questions «Да». Answers the messages shown and the text of each letter written, its paragraphs (and
+    ''' table cells) joined by «|».</summary>
     Private Function MakeLetters(Of T As {Form, New})(client As String, Optional setUp As Action(Of T) = Nothing) As (Texts As List(Of String), Letters As String())
         Dim folder = Path.Combine(Path.GetTempPath(), "letters_" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(Path.Combine(folder, "temp"))
@@ -47,12 +58,12 @@ Public Class Jobs12_LettersTests
                 Sub(f)
                     Dim find = Function(name As String) f.Controls.Find(name, True).Single()
                     Jobs12_ToDoTests.PickResident(DirectCast(find("cmbResidents"), ComboBox), client)
-                    If setUp IsNot Nothing Then setUp(f)
-                    DirectCast(find("btnSelect"), Button).PerformClick()
-                    DirectCast(find("GridDoc"), BCCAS.Data.GridView).ChooseAllRows(True)
                     DirectCast(find("chkboxToPrint"), CheckBox).Checked = False
                     DirectCast(find("chkboxToFile"), CheckBox).Checked = True
                     DirectCast(find("chkboxToLog"), CheckBox).Checked = False
+                    If setUp IsNot Nothing Then setUp(f)
+                    DirectCast(find("btnSelect"), Button).PerformClick()
+                    DirectCast(find("GridDoc"), BCCAS.Data.GridView).ChooseAllRows(True)
                     find("TxtFilePath").Text = folder
                     find("TxtTemplatePath").Text = BCCAS.Configuration.StartupPath
                     find("txtTELEFON").Text = "+7 495 000-00-00"
@@ -84,24 +95,35 @@ Public Class Jobs12_LettersTests
     End Function
 
     ' 12.10, 12.11 Уведомления о поступлении валюты РФ, single and summary: the windows list the clients (the client types
-    ' B and P of their type flags are in the database) and make the chosen client's notice of its payment: the 15th of the
-    ' next month (the summary's D_CHECK) 15.01.2027 and its date + 15 working days (ADD_WORK_DAYS) 25.12.2026.
+    ' B and P of their type flags are in the database) and make the chosen client's notice of its payment in roubles without
+    ' a UK of code '00000' (the default filters; one letter, one row, not those in USD, on a UK, of another code): the 15th of the
+    ' next month (the summary's D_CHECK) 15.01.2027 and its date + 15 working days (ADD_WORK_DAYS) 25.12.2026. None of 6 000 000
+    ' roubles or more; none with «Юридическое лицо» unticked in «Настройка» (FrmUVED_TunerRekvResident's setting).
     <Fact>
     Public Sub RoublesNotices_MakeTheChosenClientsNotice()
         ClientsWithPayments("ООО «Рубль»", "643")
         Assert.Contains("|Дата платежа: 04.12.2026|Номер референса: REF-13|", Letter(Of FrmUVED_RUB)("ООО «Рубль» 2"))
-        Assert.Contains("|04.12.2026||15.01.2027|25.12.2026|77|", Letter(Of FrmUVED_ALL_RUB)("ООО «Рубль» 2"))
+        Assert.Single(Text.RegularExpressions.Regex.Matches(Letter(Of FrmUVED_ALL_RUB)("ООО «Рубль» 2"), "\|04\.12\.2026\|\|15\.01\.2027\|25\.12\.2026\|77\|"))
+        Assert.Empty(MakeLetters(Of FrmUVED_RUB)("ООО «Рубль» 2", Sub(f) f.chkMore6M.Checked = True).Letters)
+        SetPrivateIni(gAppName, "FRMUVED_RUB_UVED_TYPE_U", "0", gBCCASSETFileName)
+        Try
+            Assert.DoesNotContain(MakeLetters(Of FrmUVED_RUB)("ООО «Рубль» 2").Letters, Function(x) x.Contains("«Рубль»"))
+        Finally
+            SetPrivateIni(gAppName, "FRMUVED_RUB_UVED_TYPE_U", "1", gBCCASSETFileName)
+        End Try
     End Sub
 
     ' 12.12, 12.13 Уведомления о поступлении иностранной валюты, single and summary: the payment's date + 15 working days
-    ' (VIOLATIONS_CALC_DATE_CHECK_117_1_3, D_CHECK) 25.12.2026; the single notice fills its last tag, the phone.
+    ' (VIOLATIONS_CALC_DATE_CHECK_117_1_3, D_CHECK) 25.12.2026; the single notice fills its last tag, the phone. Of the USD
+    ' payment alone (not in roubles, on a UK, of another code); logged, it is no longer listed under «не формировались».
     <Fact>
     Public Sub CurrencyNotices_GiveTheControlDateAndPhone()
         ClientsWithPayments("ООО «Валюта»", "840")
-        Dim notice = Letter(Of FrmUVED_VAL)("ООО «Валюта» 2")
+        Dim notice = Letter(Of FrmUVED_VAL)("ООО «Валюта» 2", Sub(f) f.chkboxToLog.Checked = True)
         Assert.Contains("|Дата платежа + 15 рабочих дней: 25.12.2026|", notice)
         Assert.EndsWith("|Контактный телефон: +7 495 000-00-00", notice)
-        Assert.Contains("|04.12.2026|25.12.2026|", Letter(Of FrmUVED_ALL_VAL)("ООО «Валюта» 2"))
+        Assert.Empty(MakeLetters(Of FrmUVED_VAL)("ООО «Валюта» 2").Letters)
+        Assert.Single(Text.RegularExpressions.Regex.Matches(Letter(Of FrmUVED_ALL_VAL)("ООО «Валюта» 2"), "\|04\.12\.2026\|25\.12\.2026\|\|77\|"))
     End Sub
 
     ' 12.14, 12.16 Письма с сальдо по УК, с информацией об истекших УК: the Word table's line of tags (found by the row's
