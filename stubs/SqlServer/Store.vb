@@ -653,8 +653,7 @@ Public Class SqlStore
     End Function
 
     ''' <summary>A row matches when every passed parameter that is a column of the table has its value (NULL, '', an id
-    ''' of 0 and a contract's version DOG_NPP 0 match all; a list "*A*# *B*" any of its codes). @UID names the user who asks (one user signs in here), not a filter; nor is @PR_REZ
-    ''' sent with @PR_NOTREZ (the letter windows' flag «residents included», not the client's PR_REZ R/N).
+    ''' of 0 and a contract's version DOG_NPP 0 match all; a list "*A*# *B*" any of its codes). @UID names the user who asks (one user signs in here), not a filter.
     ''' A row kept under a UK without a contract of its own (a PD of the 181-И card: PS_ID, DOG_ID NULL) is on its UK's
     ''' contract: it matches @DOG_ID (and -1, no contract) by the UK's DOG_ID, @DOG_NPP by the UK's DOG_NPP, also where its
     ''' table keeps no DOG_ID column (an e-copy the e-copy card typed under a UK: PS_ID only). A row kept by its document's
@@ -662,7 +661,7 @@ Public Class SqlStore
     ''' is on its document's UK and contract: it matches @PS_ID, @DOG_ID, @DOG_NPP as the document answers them.</summary>
     Private Function Matches(r As Dictionary(Of String, Object), passed As Dictionary(Of String, Object), t As Table) As Boolean
         For Each kv In passed
-            If kv.Key.Equals("UID", StringComparison.OrdinalIgnoreCase) OrElse kv.Key.Equals("PR_REZ", StringComparison.OrdinalIgnoreCase) AndAlso passed.ContainsKey("PR_NOTREZ") Then Continue For
+            If kv.Key.Equals("UID", StringComparison.OrdinalIgnoreCase) Then Continue For
             If TypeOf kv.Value Is DBNull OrElse kv.Value Is Nothing OrElse TdsType.ToText(kv.Value) = "" Then Continue For
             ' The net number 000 is the operator who sees every client's records.
             If kv.Key.Equals("NSET", StringComparison.OrdinalIgnoreCase) AndAlso TdsType.ToText(kv.Value).Trim() = "000" Then Continue For
@@ -2883,6 +2882,28 @@ Public Class SqlStore
             Dim user = take("UID_NAME"), till = take("DATE_MAKE_END")
             If user IsNot Nothing Then rules.Add(Function(r) Normal(Computed("UID_NAME", r)) = user)
             If till IsNot Nothing Then passed("DATE_MAKE_END") = TdsType.ToDate(till).AddDays(-1)
+        End If
+        ' The notices of payments (OPLATA_SELECT_UVED_*, 12.10-12.13): the roubles' (_RUB) of payments in roubles (VALP 643), the
+        ' currency ones (_VAL) of the others; «Только платежи без идентификации на УК» (@FLAG_NO_PS 1) those without a UK, «… с
+        ' кодом вида валютной операции '00000'» (@FLAG_NO_KODOP 1) those of that code, «… на сумму равную или превышающую 6 000 000
+        ' рублей» (@FLAG_MORE_6M 1) those so; @STATUS_UVED 1 those not in the window's journal (UVED_*_LOG, by OPL_ID), 2 those in it.
+        If name.StartsWith("OPLATA_SELECT_UVED_") Then
+            rules.Add(Function(r) (Normal(Cell(r, "VALP")) = "643") = name.Contains("_RUB"))
+            If take("FLAG_NO_PS") = "1" Then rules.Add(Function(r) Not has(r, "PS_ID"))
+            If take("FLAG_NO_KODOP") = "1" Then rules.Add(Function(r) TdsType.ToText(Cell(r, "KODOP")).Trim() = "00000")
+            If take("FLAG_MORE_6M") = "1" Then rules.Add(Function(r) Amount(Cell(r, "SUMP")) >= 6000000D)
+            Dim status = take("STATUS_UVED"), journal As Table = Nothing
+            If status = "1" OrElse status = "2" Then
+                Dim logged = New HashSet(Of String)(If(tables.TryGetValue(name.Replace("OPLATA_SELECT_", "").Replace("_FOR_RESIDENT", "") & "_LOG", journal), journal.Rows,
+                                                       New List(Of Dictionary(Of String, Object))).Select(Function(x) Normal(Cell(x, "OPL_ID"))))
+                rules.Add(Function(r) logged.Contains(Normal(Cell(r, "OPL_ID"))) = (status = "2"))
+            End If
+        End If
+        ' The letter windows' «Настройка» (FrmUVED_TunerRekvResident) sends @PR_REZ / @PR_NOTREZ and @TYPE_B, _F, _I, _P, _U: 0
+        ' leaves out the clients (the row's RESIDENT_ID) that are residents (PR_REZ R) / non-residents (N) / of that TYPE.
+        If passed.ContainsKey("PR_NOTREZ") Then
+            Dim off = {"PR_REZ:PR_REZ:R", "PR_NOTREZ:PR_REZ:N"}.Concat("BFIPU".Select(Function(c) "TYPE_" & c & ":TYPE:" & c)).Select(Function(f) f.Split(":"c)).Where(Function(f) take(f(0)) = "0").ToList()
+            If off.Count > 0 Then rules.Add(Function(r) Not off.Any(Function(f) Normal(Lookup("RESIDENTS", "RESIDENT_ID", Cell(r, "RESIDENT_ID"), f(1))) = f(2)))
         End If
         ' An archive journal's status filter (@PR_KVITOK, the 4498-У journal's @KVIT_REZ_ARH) keeps the rows the journal names
         ' alike (StatusNames: no status and 0 are both «Отправлен»).
