@@ -98,12 +98,11 @@ Partial Public Class FrmXmlDoc_UKContract
     Public IsCorrect As Boolean
 
     ''' <summary>
-    ''' Nothing until assigned, since the declaration has no New; any lookup, Add or Count before
-    ''' assignment throws NullReferenceException. Keys are unique: Add with a key already present
-    ''' throws ArgumentException, while assigning through the indexer replaces the page stored under
-    ''' that key.
+    ''' Keyed by section index, this holds the tab last open in each section so that switching back
+    ''' restores it. Keys are unique: Add with a key already present throws ArgumentException, while
+    ''' assigning through the indexer replaces the page stored under that key.
     ''' </summary>
-    Private currentTabs As Dictionary(Of Integer, TabPage)
+    Private currentTabs As New Dictionary(Of Integer, TabPage)
 
 #End Region
 

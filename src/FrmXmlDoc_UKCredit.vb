@@ -48,11 +48,11 @@ Partial Public Class FrmXmlDoc_UKCredit
     ''' </summary>
     Public IsCorrect As Boolean
     ''' <summary>
-    ''' No initializer is given, so this is Nothing until assigned, and indexing it before then
-    ''' throws NullReferenceException. With an Integer key, Add throws on a duplicate key, while the
-    ''' indexer overwrites the existing entry. TabPage references stored here stay alive even when a
-    ''' page is not in a TabControl's TabPages collection.
+    ''' Keyed by section index, this holds the tab last open in each section so that switching back
+    ''' restores it. With an Integer key, Add throws on a duplicate key, while the indexer overwrites
+    ''' the existing entry. TabPage references stored here stay alive even when a page is not in a
+    ''' TabControl's TabPages collection.
     ''' </summary>
-    Private currentTabs As Dictionary(Of Integer, TabPage)
+    Private currentTabs As New Dictionary(Of Integer, TabPage)
 
 End Class

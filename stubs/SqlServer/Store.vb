@@ -2725,6 +2725,11 @@ Public Class SqlStore
         Dim kind = If(name.StartsWith("U4512_LIST_"), If(name.EndsWith("KR"), "0", "1"), Nothing)
         Dim last = name.EndsWith("_LAST_NPP")
         Dim sent As Boolean? = If(name = "ZAPROS_KFM_ALL_SEND_SELECT", True, If(name = "ZAPROS_KFM_ALL_SELECT" OrElse name = "ZAPROS_KFM_EXPORT_EXCEL", False, CType(Nothing, Boolean?)))
+        ' ZAPROS_KFM_CHECK_RESIDENTS (Frm321P's protocol on opening, @BANK_ID, @NSET) lists the clients of the 321-П records
+        ' (ZAPROS_KFM_ALL) without the client card's mark «Включать информацию … в ОЭС» (CHECK321P '*').
+        Dim records As Table = Nothing
+        Dim unmarked = If(name = "ZAPROS_KFM_CHECK_RESIDENTS", New HashSet(Of String)(If(tables.TryGetValue("ZAPROS_KFM_ALL", records), records.Rows,
+                              New List(Of Dictionary(Of String, Object))).Select(Function(x) Normal(Cell(x, "RESIDENT_ID")))), Nothing)
         Dim partner As Object = Nothing, ofUk As Object = Nothing
         If name = "IN_PART_SELECT_BY_PS" AndAlso passed.ContainsKey("PS_ID") Then
             Dim ps As Table = Nothing
@@ -2739,7 +2744,8 @@ Public Class SqlStore
                            (Not credit.HasValue OrElse IsCredit(Value(r, "VID_KONTR")) = credit.Value) AndAlso
                            (kind Is Nothing OrElse Normal(Value(r, "IS_CONTRACT")) = kind) AndAlso
                            (Not last OrElse CInt(Computed("PR_LAST", r)) = 1) AndAlso
-                           (Not sent.HasValue OrElse (TypeOf Cell(r, "ZAPROS_KFM_ID") Is DBNull) <> sent.Value)
+                           (Not sent.HasValue OrElse (TypeOf Cell(r, "ZAPROS_KFM_ID") Is DBNull) <> sent.Value) AndAlso
+                           (unmarked Is Nothing OrElse unmarked.Contains(Normal(Cell(r, "RESIDENT_ID"))) AndAlso Normal(Cell(r, "CHECK321P")) <> "*")
     End Function
 
     ''' <summary>@FLAG_NO_AUTHORISE 1, the lists' filter «not authorised» (payments, PD, VO, UK, contracts): only the rows

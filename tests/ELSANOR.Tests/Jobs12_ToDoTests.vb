@@ -148,15 +148,18 @@ Public Class Jobs12_ToDoTests
 
     ' 12.27 «Удалить» takes the chosen operation out of the list (asked first); «Выбрать все» ticks the rest for the file.
     ' 12.28 «Сформировать DBF-файл ОЭС» (performer and phone typed) writes the ticked operation into the DBF file named
-    ' in the window, with its client and counterparty, and moves it to the sent list, listed there with its file.
+    ' in the window, with its client and counterparty, and moves it to the sent list, listed there with its file. The
+    ' protocol the window writes on opening (321PWARN.TXT) lists no client without a name.
     <Fact>
     Public Sub Operations321P_DeletedAndTheRestTicked()
         Dim tag = Guid.NewGuid().ToString("N").Substring(0, 6)
         Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "321P_" & tag)
         IO.Directory.CreateDirectory(folder)
         Dim left As String() = Nothing, ticked As Boolean() = Nothing, notSent As String() = Nothing, sent As String() = Nothing, file As String = Nothing
+        Dim protocol As String() = Nothing
         Dim texts = Window321P(tag, folder,
             Sub(f)
+                protocol = IO.File.ReadAllLines(IO.Path.Combine(folder, "321PWARN.TXT"))
                 f.btnRefreshFilter.PerformClick()
                 PickNotSendRow("Бета " & tag)
                 f.btnDel.PerformClick()
@@ -176,6 +179,9 @@ Public Class Jobs12_ToDoTests
             End Sub)
         Assert.Contains(texts, Function(t) t.Contains("Вы действительно хотите удалить операцию"))
         Assert.True(Not texts.Any(Function(t) t.Contains("Ошибка")), String.Join(" | ", texts))
+        ' Each numbered row of the protocol names its client (the column after the number's ten characters).
+        Assert.Contains("Список Клиентов Банка, у которых отсутствует отметка о включении в ОЭС.", protocol)
+        Assert.All(protocol.Where(Function(l) Text.RegularExpressions.Regex.IsMatch(l, "^ *\d+ ")), Sub(l) Assert.NotEqual("", Mid(l, 11, 43).Trim()))
         Assert.Equal({"ООО «Альфа " & tag & "»"}, left)
         Assert.NotEmpty(ticked)
         Assert.All(ticked, Sub(x) Assert.True(x))

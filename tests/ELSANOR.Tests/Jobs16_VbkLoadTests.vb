@@ -13,9 +13,10 @@ Public Class Jobs16_VbkLoadTests
     ' «Просмотр ВБК и принятие» opens it with its resident, contract, registration record, third party, payment
     ' period, documents of subsections III.I and III.II and section V. The same VBK under another number, loaded with
     ' «Загрузить» (pre-loaded in one step), and the first show each their two payments (section II) and documents of
-    ' section III with the columns the review reads, and in both «Сохранить» and «Принять контракт на обслуживание»
-    ' go through (the acceptance opened on the review's opening and again on «Принять») without asking about a changed
-    ' kind of contract; saved twice so, each is read again with its counterparty and registration record once.
+    ' section III with the columns the review reads, each shown when «Раздел II» / «Раздел III» is chosen, and in both
+    ' «Сохранить» and «Принять контракт на обслуживание» go through (the acceptance opened on the review's opening and
+    ' again on «Принять») without asking about a changed kind of contract; saved twice so, each is read again with its
+    ' counterparty and registration record once.
     <Fact>
     Public Sub LoadVbkWithoutTransaction_IsListedAndReviewed()
         Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "vbkctrl_" & Guid.NewGuid().ToString("N"))
@@ -53,7 +54,7 @@ Public Class Jobs16_VbkLoadTests
         Insert(db.ConnectionString(), "XML_VBK_LOAD_VBK_CONTRACT_181_R4_R3_R2_R1_EI", "@XML_VBK_ID", "@XML_VBK", xml.ToString().Replace(nPS, "26020003/2222/0000/1/1"),
                "@FILENAME", "VBK26020003_2222_0000_1_1.xml", "@FILESIZE", 1)
         Dim listed As DataGridViewRow = Nothing, loaded As Object = Nothing
-        Dim seen As New List(Of String), sections As New List(Of String), saved As New List(Of String)
+        Dim seen As New List(Of String), sections As New List(Of String), saved As New List(Of String), shown As New List(Of String)
         Dim loadings = 0, reviews = 0, acceptances = 0, ids As New List(Of Integer)
         Dim main = MainWindow()
         Try
@@ -108,6 +109,11 @@ Public Class Jobs16_VbkLoadTests
                         Loop
                         Run(f, "bSave_Click")
                         Run(f, "bAccept_Click")
+                        ' «Раздел II» and «Раздел III» chosen in «Укажите раздел для просмотра» show the payments' and the PD's tabs.
+                        For Each section In {"ВБК. Раздел II.", "ВБК. Раздел III."}
+                            f.cbR12345.SelectedIndex = f.cbR12345.FindString(section)
+                            shown.Add(f.tabs.SelectedTab.Text)
+                        Next
                         f.DialogResult = DialogResult.Cancel
                     End Sub)
                 Run(main, "mnuAcceptUKLoad_Click")
@@ -133,10 +139,13 @@ Public Class Jobs16_VbkLoadTests
                         "ДТ-1    ", "ДТ-3 1/643 01 150.00 0", "ДТ-2 02 200.00 0"}
         Assert.Equal(reviewed.Concat(reviewed).ToArray(), sections.ToArray())
         Assert.Equal({"1 1", "1 1"}, saved.ToArray())
+        Dim pages = {"Сведения о платежах", "III.I. Сведения о подтверждающих документах"}
+        Assert.Equal(pages.Concat(pages).ToArray(), shown.ToArray())
     End Sub
 
     ' 16.11/16.12 A credit agreement's VBK (vbk_kr6) loaded section by section, and one pre-loaded: «Просмотр ВБК и
-    ' принятие» opens each with its resident, agreement and tranche (XML_VBK_CREDIT_SELECT answered from its stored rows).
+    ' принятие» opens each with its resident, agreement and tranche (XML_VBK_CREDIT_SELECT answered from its stored rows),
+    ' and «Раздел II» chosen shows the payments' tab.
     <Fact>
     Public Sub LoadCreditVbkWithoutTransaction_IsReviewed()
         Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "vbkcred_" & Guid.NewGuid().ToString("N"))
@@ -183,6 +192,8 @@ Public Class Jobs16_VbkLoadTests
                     Sub(f)
                         seen.AddRange({f.tbResident.Text, f.tbInn.Text, f.tbD104.Text, f.tbD108.Text})
                         seen.AddRange(f.gvTRANSH.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("D114").Value.ToString()))
+                        f.cbR12345.SelectedIndex = f.cbR12345.FindString("ВБК. Раздел II.")
+                        seen.Add(f.tabs.SelectedTab.Text)
                         ' The tranches' editor numbers a new one after the greatest of their ids.
                         Assert.All(f.gvTRANSH.Rows.Cast(Of DataGridViewRow), Sub(r) Integer.Parse(r.Cells("XML_VBK_TRANSH_ID").Value.ToString()))
                         f.DialogResult = DialogResult.Cancel
@@ -195,6 +206,7 @@ Public Class Jobs16_VbkLoadTests
             CloseMainWindow()
             IO.Directory.Delete(folder, True)
         End Try
-        Assert.Equal({"ООО «Заёмщик»", "7701234568", "KR-16", "90000.00", "45000.00", "ООО «Заёмщик»", "7701234568", "KR-16", "90000.00", "45000.00"}, seen.ToArray())
+        Assert.Equal({"ООО «Заёмщик»", "7701234568", "KR-16", "90000.00", "45000.00", "Сведения о платежах",
+                      "ООО «Заёмщик»", "7701234568", "KR-16", "90000.00", "45000.00", "Сведения о платежах"}, seen.ToArray())
     End Sub
 End Class
