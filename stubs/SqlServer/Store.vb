@@ -311,7 +311,7 @@ Public Class SqlStore
             ' the form's, of the form's value (SUMK; else none: the contract's sum is not the PD's).
             If fromFts Then
                 passed("N_GTD") = passed(number) : passed("SUMP") = passed(If(fromDt, "G222", "G07_STOIM")) : passed("KODD") = If(fromDt, "01_", "22_") & If(Normal(passed(If(fromDt, "G011", "G04"))) = "ИМ", "4", "3")
-                passed("D_DOC") = Date.ParseExact(TdsType.ToText(passed(number)).Split("/"c)(1), "ddMMyy", CultureInfo.InvariantCulture)
+                passed("D_DOC") = DateInNumber(passed(number))
                 passed("VALP") = Lookup("VALW", "KOD_LAT", passed(If(fromDt, "G221", "G07_KOD")), "KOD")
                 passed("VALK") = Value(passed, "KVALK")
                 passed("SUMK") = If(Normal(passed("VALK")) = Normal(passed("VALP")), passed("SUMP"), DBNull.Value)
@@ -339,8 +339,9 @@ Public Class SqlStore
             Select Case verb
                 Case "SELECT", "SEL"
                     Dim rows = t.Rows.Where(Function(r) Matches(r, passed, t) AndAlso narrow(r)).ToList()
-                    ' (The receipts of a bank's archive, *_ARJ_FTS[_DETAILS]_KVIT_SELECT with @GTD_ARJ_BANK_ID / @STAT_ARJ_BANK_ID: those
-                    ' whose KVIT_FILENAME is a FILENAME of the archive's file list, *_ARJ_BANK_DETAILS.)
+                    ' A first set written TABLE/COLUMN=OWN: (Links(0)): the receipts of a bank's archive, *_ARJ_FTS[_DETAILS]_KVIT_SELECT
+                    ' with @GTD_ARJ_BANK_ID / @STAT_ARJ_BANK_ID, whose KVIT_FILENAME is a FILENAME of the archive's file list
+                    ' (*_ARJ_BANK_DETAILS); the clients of the bank's 321-П records (ZAPROS_KFM_CHECK_RESIDENTS).
                     If info.Links.ContainsKey(0) Then
                         Dim within As Table = Nothing, by = info.Links(0)(1).Split("="c)
                         If Not tables.TryGetValue(info.Links(0)(0), within) Then within = New Table()
@@ -650,6 +651,12 @@ Public Class SqlStore
         Dim v As Object = Nothing
         If r.TryGetValue(column, v) AndAlso v IsNot Nothing Then Return v
         Return DBNull.Value
+    End Function
+
+    ''' <summary>The date in a DT's or statistical form's number (ND, REGNUM: its middle part, ddMMyy); else NULL.</summary>
+    Private Shared Function DateInNumber(number As Object) As Object
+        Dim d As Date, parts = TdsType.ToText(number).Split("/"c)
+        Return If(parts.Length > 1 AndAlso Date.TryParseExact(parts(1), "ddMMyy", CultureInfo.InvariantCulture, DateTimeStyles.None, d), CObj(d), DBNull.Value)
     End Function
 
     ''' <summary>A row matches when every passed parameter that is a column of the table has its value (NULL, '', an id
@@ -2757,11 +2764,9 @@ Public Class SqlStore
         Dim kind = If(name.StartsWith("U4512_LIST_"), If(name.EndsWith("KR"), "0", "1"), Nothing)
         Dim last = name.EndsWith("_LAST_NPP")
         Dim sent As Boolean? = If(name = "ZAPROS_KFM_ALL_SEND_SELECT", True, If(name = "ZAPROS_KFM_ALL_SELECT" OrElse name = "ZAPROS_KFM_EXPORT_EXCEL", False, CType(Nothing, Boolean?)))
-        ' ZAPROS_KFM_CHECK_RESIDENTS (Frm321P's protocol on opening, @BANK_ID, @NSET) lists the clients of the 321-П records
-        ' (ZAPROS_KFM_ALL) without the client card's mark «Включать информацию … в ОЭС» (CHECK321P '*').
-        Dim records As Table = Nothing
-        Dim unmarked = If(name = "ZAPROS_KFM_CHECK_RESIDENTS", New HashSet(Of String)(If(tables.TryGetValue("ZAPROS_KFM_ALL", records), records.Rows,
-                              New List(Of Dictionary(Of String, Object))).Select(Function(x) Normal(Cell(x, "RESIDENT_ID")))), Nothing)
+        ' ZAPROS_KFM_CHECK_RESIDENTS (Frm321P's protocol on opening; the clients of the 321-П records: procedures.tsv) lists
+        ' those without the client card's mark «Включать информацию … в ОЭС» (CHECK321P '*').
+        Dim unmarked = name = "ZAPROS_KFM_CHECK_RESIDENTS"
         Dim partner As Object = Nothing, ofUk As Object = Nothing
         If name = "IN_PART_SELECT_BY_PS" AndAlso passed.ContainsKey("PS_ID") Then
             Dim ps As Table = Nothing
@@ -2777,7 +2782,7 @@ Public Class SqlStore
                            (kind Is Nothing OrElse Normal(Value(r, "IS_CONTRACT")) = kind) AndAlso
                            (Not last OrElse CInt(Computed("PR_LAST", r)) = 1) AndAlso
                            (Not sent.HasValue OrElse (TypeOf Cell(r, "ZAPROS_KFM_ID") Is DBNull) <> sent.Value) AndAlso
-                           (unmarked Is Nothing OrElse unmarked.Contains(Normal(Cell(r, "RESIDENT_ID"))) AndAlso Normal(Cell(r, "CHECK321P")) <> "*")
+                           (Not unmarked OrElse Normal(Cell(r, "CHECK321P")) <> "*")
     End Function
 
     ''' <summary>@FLAG_NO_AUTHORISE 1, the lists' filter «not authorised» (payments, PD, VO, UK, contracts): only the rows
@@ -3184,9 +3189,8 @@ Public Class SqlStore
                 ' A violation's norm, by its type (TYPES_VIOLATIONS).
                 If r.ContainsKey("VIOLATION_TYPE") AndAlso Not r.ContainsKey(column) Then Return Lookup("TYPES_VIOLATIONS", "VIOLATION_TYPE", Cell(r, "VIOLATION_TYPE"), If(column.ToUpperInvariant() = "NPA", "NAME_REGULATORY_ACT", column))
             Case "D_DT", "D_SF"
-                ' A DT's (statistical form's) date, the FTS lists' «Дата ДТ»: its number's middle part (ND, REGNUM: ddMMyy), as its PD keeps it.
-                Dim d As Date, number = TdsType.ToText(Cell(r, If(column.ToUpperInvariant() = "D_DT", "ND", "REGNUM"))).Split("/"c)
-                If number.Length > 1 AndAlso Date.TryParseExact(number(1), "ddMMyy", CultureInfo.InvariantCulture, DateTimeStyles.None, d) Then Return d
+                ' A DT's (statistical form's) date, the FTS lists' «Дата ДТ»: the date in its number (ND, REGNUM), as its PD keeps it.
+                Return DateInNumber(Cell(r, If(column.ToUpperInvariant() = "D_DT", "ND", "REGNUM")))
             Case "SPR_CONFIRM_PD_ID"
                 ' A statistical form's PD (STAT_SELECT_FOR_REPORT): the PD that keeps the form's STAT_ID; a DT's (GTD_SELECT_FOR_REPORT) so its GTD_ID.
                 If r.ContainsKey("STAT_ID") Then Return Lookup("SPR_CONFIRM", "STAT_ID", Cell(r, "STAT_ID"), "PD_ID")
