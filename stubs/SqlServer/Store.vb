@@ -1335,8 +1335,18 @@ Public Class SqlStore
                          Tuple.Create("R3/Table7", "XML_VBK_SPR_CONFIRM", "D301 D302 D303 D304 F304 D305 D306 D307 D308 D309 D310 D311 D312 D398 PR_265FZ SUM1_265FZ SUM1_N_265FZ SUM2_265FZ SUM2_N_265FZ REGN0 DATE N_RAZDEL_VBK='1'"),
                          Tuple.Create("R3/Table71", "XML_VBK_SPR_CONFIRM2", "D341 D342 D343 D344 D345 D346 D347 D348 D349 D350 D351 D352 D397 PR_265FZ SUM1_265FZ SUM1_N_265FZ SUM2_265FZ SUM2_N_265FZ REGN0 DATE N_RAZDEL_VBK='2'"),
                          Tuple.Create("R4/Table8", "XML_VBK_PS_IV_I_VBK", "D402 D403 D404 D405 D406 D407 D408 D499 REGN0 DATE"), Tuple.Create("R4/Table9", "XML_VBK_PS_IV_II_VBK", "D422 D423 D424 D425 D426 D427 D428 D429 REGN0 DATE")}
-    Private Shared ReadOnly VbkCreditLists As Tuple(Of String, String, String)() = {Tuple.Create("R1/Table1", "XML_VBK_IN_PART", "D101 D102 D103"), Tuple.Create("R1/Table3", "XML_VBK_TRANSH", "D113 D114 D115 D116 D117"),
-                       Tuple.Create("R1/Table8", "XML_VBK_GRAF_VOZVR", "D135 D136 D137 D138 D139 D140"), Tuple.Create("R1/Table9", "XML_VBK_ZAIM", "D142 D143 D144 D145")}
+    Private Shared ReadOnly VbkCreditLists As Tuple(Of String, String, String)() = {Tuple.Create("R1/Table1", "XML_VBK_IN_PART", "D101 D102 D103 PRIZ_AFFILIATED=D146"), Tuple.Create("R1/Table3", "XML_VBK_TRANSH", "D113 D114 D115 D116 D117"),
+                       Tuple.Create("R1/Table4", "XML_VBK_PS_PEREVOD", "D119 D120 D121 D122"), Tuple.Create("R1/Table5", "XML_VBK_PS_MOD", "D123 D124 D125 D126 TIP"),
+                       Tuple.Create("R1/Table8", "XML_VBK_GRAF_VOZVR", "D135 D136 D137 D138 D139 D140"), Tuple.Create("R1/Table9", "XML_VBK_ZAIM", "D142 D143 D144 D145"),
+                       Tuple.Create("R1/Razdel9", "XML_VBK_PS_THIRD_PARTY", "NAME=D148 INN=D149 KODS=D150"),
+                       Tuple.Create("R3/Table11", "XML_VBK_SPR_CONFIRM", "D301 D302 D303 D304 F304 D305 D306 D307 D308 D309 D398 REGN0 DATE"),
+                       Tuple.Create("R4/Table12", "XML_VBK_RIV", "D401 D402 D403 D404 D405 D406 D407 REGN0 DATE")}
+
+    ''' <summary>The columns of a VBK's transfer rows (XML_VBK_PS_PEREVOD) as its list names them, a contract's or a credit's:
+    ''' the bank, the date it took the UK, the closing date and its basis.</summary>
+    Private Shared Function VbkTransferColumns(vbk As Dictionary(Of String, Object)) As String()
+        Return If(Normal(Cell(vbk, "IS_CONTRACT")) = "0", VbkCreditLists, VbkContractLists).Single(Function(l) l.Item2 = "XML_VBK_PS_PEREVOD").Item3.Split(" "c)
+    End Function
 
     ''' <summary>XML_VBK_LOAD_VBK_CONTRACT_181_..., _CREDIT_..., _138_...: an electronic VBK (@XML_VBK, its file @FILENAME of
     ''' @FILESIZE) pre-loaded as a row of XML_VBK: its UK, bank, resident and last registration record (closing date and
@@ -1368,7 +1378,8 @@ Public Class SqlStore
             For Each tag In {"Subject", "Rajon", "Gorod", "NPunkt", "Ulica", "Dom", "Korpus", "Ofis", "Pasport0"}
                 row(tag.ToUpperInvariant()) = text(r1, tag)
             Next
-            For Each tag In {"D104", "D105", "D106", "D107", "D108", "D109"}
+            ' A credit's Table2 also D110-D112.
+            For Each tag In {"D104", "D105", "D106", "D107", "D108", "D109", "D110", "D111", "D112"}.Take(If(contract, 6, 9))
                 row(tag) = text(r1.Element("Table2").Element("Rec"), tag)
             Next
             ' The lists of each section the procedure's name lists (_R4_R3_R2_R1_), kept as the program's own reader sends them
@@ -1472,8 +1483,8 @@ Public Class SqlStore
     End Function
 
     ''' <summary>XML_VBK_MOVE_SELECT: the pre-loaded VBK @XML_VBK_ID as the acceptance form reads it: its UK and its resident,
-    ''' the last registration record (deregistration date and basis, the date it was taken), the kind of resident from
-    ''' the UK's number.</summary>
+    ''' the last registration record (deregistration date and basis, the date it was taken; a contract's or a credit's
+    ''' columns), the kind of resident from the UK's number.</summary>
     Private Function VbkToMove(args As List(Of SqlArg)) As CallResult
         Dim passed = args.Where(Function(a) Not a.Name.StartsWith("#")).ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
         Dim res As New CallResult()
@@ -1487,8 +1498,8 @@ Public Class SqlStore
         If vbk IsNot Nothing Then
             Dim last = If(transfers Is Nothing, Nothing, transfers.Rows.LastOrDefault(Function(r) Normal(Cell(r, "XML_VBK_ID")) = Normal(Cell(vbk, "XML_VBK_ID"))))
             Dim lastCell = Function(c As String) If(last Is Nothing, DBNull.Value, Cell(last, c))
-            Dim nPS = TdsType.ToText(Cell(vbk, "PASPORT"))
-            rs.Rows.Add({Cell(vbk, "IS_CONTRACT"), DBNull.Value, DBNull.Value, lastCell("D114"), XmlDay(lastCell("D113")), DBNull.Value, DBNull.Value, XmlDay(lastCell("D112")),
+            Dim nPS = TdsType.ToText(Cell(vbk, "PASPORT")), own = VbkTransferColumns(vbk)
+            rs.Rows.Add({Cell(vbk, "IS_CONTRACT"), DBNull.Value, DBNull.Value, lastCell(own(3)), XmlDay(lastCell(own(2))), DBNull.Value, DBNull.Value, XmlDay(lastCell(own(1))),
                          XmlDay(Cell(vbk, "DATE")), nPS, If(nPS.Length > 21, CObj(CInt(nPS.Substring(21, 1))), DBNull.Value),
                          Cell(vbk, "RESIDENT"), Cell(vbk, "INN"), Cell(vbk, "KPP"), Cell(vbk, "REG_NUM"), DBNull.Value, DBNull.Value, DBNull.Value, DBNull.Value})
         End If
@@ -1544,9 +1555,9 @@ Public Class SqlStore
                 {"PARTNER_ID", NextId(partners, "PARTNER_ID")}, {"BANK_ID", passed("BANK_ID")}, {"RESIDENT_ID", client},
                 {"NAMEP", Cell(p, "D101")}, {"NAMES", Cell(p, "D102")}, {"KODS", Cell(p, "D103")}})
         Next
-        Dim transfers = table("PS_PEREVOD")
+        Dim transfers = table("PS_PEREVOD"), own = VbkTransferColumns(vbk)
         Dim records = table("XML_VBK_PS_PEREVOD").Rows.Where(Function(r) Normal(Cell(r, "XML_VBK_ID")) = Normal(Cell(vbk, "XML_VBK_ID"))).
-            Select(Function(r) New Object() {Cell(r, "D111"), XmlDay(Cell(r, "D112")), XmlDay(Cell(r, "D113")), Cell(r, "D114")}).ToList()
+            Select(Function(r) New Object() {Cell(r, own(0)), XmlDay(Cell(r, own(1))), XmlDay(Cell(r, own(2))), Cell(r, own(3))}).ToList()
         records.Add(New Object() {BankRegNumber(passed("BANK_ID")), If(given("D_OFORM_PEREVOD"), passed("D_OFORM_PEREVOD"), DBNull.Value), DBNull.Value, DBNull.Value})
         For i = 0 To records.Count - 1
             AddRow("PS_PEREVOD", transfers, New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {

@@ -144,13 +144,17 @@ Public Class Jobs16_VbkLoadTests
     End Sub
 
     ' 16.11/16.12 A credit agreement's VBK (vbk_kr6) loaded section by section, and one pre-loaded: «Просмотр ВБК и
-    ' принятие» opens each with its resident, agreement and tranche (XML_VBK_CREDIT_SELECT answered from its stored rows),
-    ' and «Раздел II» chosen shows the payments' tab.
+    ' принятие» opens each with its resident, agreement with its repayment term code, tranche, registration record and
+    ' documents (XML_VBK_CREDIT_SELECT answered from its stored rows: the pre-load keeps the lists of the sections its
+    ' name lists), the payments of the one loaded section by section with their non-resident bank, SWIFT and account,
+    ' and «Раздел II» chosen shows the payments' tab; «Принять договор на обслуживание» (the acceptance opened on the
+    ' review's opening ended first) goes on to the acceptance, whose «Принять» makes each a UK of the resident with its
+    ' registration record and this bank's.
     <Fact>
     Public Sub LoadCreditVbkWithoutTransaction_IsReviewed()
         Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "vbkcred_" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(folder)
-        Dim nPS = "2602" & New Random().Next(1000, 9999) & "/2222/0000/2/1"
+        Dim nPS = "2602" & New Random().Next(1000, 9999) & "/2222/0000/5/1"
         Dim file = IO.Path.Combine(folder, "VBK" & nPS.Replace("/", "_") & "_2222_0000.xml")
         Dim xml = <TRANSPORT verspo="АСВК">
                       <THEADER date="05/12/2026" time="10:15:00" regn="2222/0000"><RepType>vbk_kr6</RepType><Bank>ПАО «Банк»</Bank>
@@ -159,16 +163,25 @@ Public Class Jobs16_VbkLoadTests
                           <Resident>ООО «Заёмщик»</Resident><RegNum>1027700000002</RegNum><RegDate>15/05/2010</RegDate><Inn>7701234568/770101001</Inn>
                           <Subject/><Rajon/><Gorod/><NPunkt/><Ulica/><Dom/><Korpus/><Ofis/><Pasport0/><KBPr1/><KBDate1/><GR11/><GR12/><Invest/><Sum/>
                           <Table1><Rec RecID="1"><D101>Kredit GmbH</D101><D102>ГЕРМАНИЯ</D102><D103>276</D103></Rec></Table1>
-                          <Table2><Rec RecID="1"><D104>KR-16</D104><D105>20/01/2026</D105><D106></D106><D107>978</D107><D108>90000.00</D108><D109>31/12/2028</D109><D110/><D111/><D112/></Rec></Table2>
-                          <Table3><Rec RecID="1"><D113>978</D113><D114>45000.00</D114><D115>1</D115><D116>01/03/2026</D116><D117/></Rec></Table3>
-                          <Table4><Rec RecID="1"><D119>2222/0000</D119><D120>02/02/2026</D120><D121/><D122/></Rec></Table4>
-                          <Table5/><Table6/><Table7/><Table8/><Table9/><Razdel8/></R1><R2><Table10/></R2><R3><Table11/></R3><R4><Table12/></R4></TBODY>
+                          <Table2><Rec RecID="1"><D104>KR-16</D104><D105>20/01/2026</D105><D106></D106><D107>978</D107><D108>90000.00</D108><D109>31/12/2028</D109><D110>5000.00</D110><D111/><D112>5</D112></Rec></Table2>
+                          <Table3><Rec RecID="1"><D113>1</D113><D114>978</D114><D115>45000.00</D115><D116>5</D116><D117>01/03/2026</D117></Rec></Table3>
+                          <Table4><Rec RecID="1"><D119>2222/0000</D119><D120/><D121>01/12/2026</D121><D122>6.1.1</D122></Rec></Table4>
+                          <Table5/><Table6/><Table7/><Table8/><Table9/><Razdel8/></R1>
+                          <R2><Table10><Rec RecID="1" regn0="2222/0000" date="10/03/2026"><D201>1</D201><D202>10/03/2026</D202><D203>1</D203><F203/><D204>21100</D204>
+                              <D205>978</D205><D206>45000.00</D206><D207>978</D207><D208>45000.00</D208><D209>276</D209><D210/><D211>276</D211><F211>Commerzbank AG</F211>
+                              <F212>COBADEFF</F212><F213>DE89370400440532013000</F213><D213/><D214/><D298/></Rec>
+                              <Rec RecID="2" regn0="2222/0000" date="20/03/2026"><D201>2</D201><D202>20/03/2026</D202><D203>2</D203><F203/><D204>21200</D204>
+                              <D205>978</D205><D206>500.00</D206><D207>978</D207><D208>500.00</D208><D209>276</D209><D210/><D211/><F211/><F212/><F213/><D213/><D214/><D298/></Rec></Table10></R2>
+                          <R3><Table11><Rec RecID="1" regn0="2222/0000" date="10/03/2026"><D301>1</D301><D302>ПД-1</D302><D303>10/03/2026</D303><D304>03_3</D304><F304/>
+                              <D305>978</D305><D306>45000.00</D306><D307>978</D307><D308>45000.00</D308><D309/><D398/></Rec>
+                              <Rec RecID="2" regn0="2222/0000" date="20/03/2026"><D301>2</D301><D302>ПД-2</D302><D303>20/03/2026</D303><D304>03_3</D304><F304/>
+                              <D305>978</D305><D306>500.00</D306><D307>978</D307><D308>500.00</D308><D309/><D398/></Rec></Table11></R3><R4><Table12/></R4></TBODY>
                   </TRANSPORT>
         IO.File.WriteAllText(file, "<?xml version=""1.0"" encoding=""windows-1251""?>" & vbCrLf & xml.ToString(), Text.Encoding.GetEncoding(1251))
         ' An earlier VBK pre-loaded, so the list does not open the loading dialog itself.
-        Insert(db.ConnectionString(), "XML_VBK_LOAD_VBK_CREDIT_181_R4_R3_R1_KR", "@XML_VBK_ID", "@XML_VBK", xml.ToString().Replace(nPS, "26020004/2222/0000/2/1"),
-               "@FILENAME", "VBK26020004_2222_0000_2_1.xml", "@FILESIZE", 1)
-        Dim seen As New List(Of String)
+        Insert(db.ConnectionString(), "XML_VBK_LOAD_VBK_CREDIT_181_R4_R3_R1_KR", "@XML_VBK_ID", "@XML_VBK", xml.ToString().Replace(nPS, "26020004/2222/0000/5/1"),
+               "@FILENAME", "VBK26020004_2222_0000_5_1.xml", "@FILESIZE", 1)
+        Dim seen As New List(Of String), accepting = False
         Dim main = MainWindow()
         Try
             Using answers = New ModalAnswers() With {.Yes = True}
@@ -182,31 +195,58 @@ Public Class Jobs16_VbkLoadTests
                     Sub(f)
                         Run(f, "bAdd_Click")
                         ' The VBK loaded section by section, then the one pre-loaded.
-                        For Each n In {nPS, "26020004/2222/0000/2/1"}
+                        For Each n In {nPS, "26020004/2222/0000/5/1"}
                             f.gridVBK.SetCurrentRow(f.gridVBK.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("PASPORT").Value) = n).Index)
                             Run(f, "bAccept_Click")
                         Next
                     End Sub)
-                answers.Answer(Of FrmXmlDoc_Move)(Sub(m) Return)
+                ' The acceptance the review opened with is left unanswered; the one «Принять договор на обслуживание» opens
+                ' is accepted.
+                answers.Answer(Of FrmXmlDoc_Move)(
+                    Sub(m)
+                        If Not accepting Then Return
+                        accepting = False
+                        Run(m, "bLoad_Click")
+                    End Sub)
                 answers.Answer(Of FrmXmlDoc_UKCredit)(
                     Sub(f)
-                        seen.AddRange({f.tbResident.Text, f.tbInn.Text, f.tbD104.Text, f.tbD108.Text})
-                        seen.AddRange(f.gvTRANSH.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("D114").Value.ToString()))
+                        seen.AddRange({f.tbResident.Text, f.tbInn.Text, f.tbD104.Text, f.tbD108.Text, f.tbD110.Text, f.cbD112.Text})
+                        For Each list In {Tuple.Create(f.gvTRANSH, "D114 D115"), Tuple.Create(f.gvPS_PEREVOD, "D119 D121 D122"), Tuple.Create(f.gvSPR_CONFIRM, "D302 D308"),
+                                          Tuple.Create(f.gvOPLATA, "D206 D211 F211 F212 F213")}
+                            For Each r In list.Item1.Rows.Cast(Of DataGridViewRow)
+                                seen.Add(String.Join(" ", list.Item2.Split(" "c).Select(Function(c) Convert.ToString(r.Cells(c).Value))))
+                            Next
+                        Next
                         f.cbR12345.SelectedIndex = f.cbR12345.FindString("ВБК. Раздел II.")
                         seen.Add(f.tabs.SelectedTab.Text)
                         ' The tranches' editor numbers a new one after the greatest of their ids.
                         Assert.All(f.gvTRANSH.Rows.Cast(Of DataGridViewRow), Sub(r) Integer.Parse(r.Cells("XML_VBK_TRANSH_ID").Value.ToString()))
-                        f.DialogResult = DialogResult.Cancel
+                        Dim until = Now.AddSeconds(20)
+                        Do While Application.OpenForms.OfType(Of FrmXmlDoc_Move)().Any(Function(m) m.Visible) AndAlso Now < until
+                            Application.DoEvents()
+                            Threading.Thread.Sleep(10)
+                        Loop
+                        accepting = True
+                        Run(f, "bAccept_Click")
                     End Sub)
                 Run(main, "mnuAcceptUKLoad_Click")
                 Assert.Contains(answers.Texts, Function(t) t.Contains("Предварительная загрузка ВБК успешно выполнена."))
-                Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("Ошибка"))
+                Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("Ошибка") OrElse t.Contains("Exception") OrElse t.Contains("Не указан"))
+                Assert.True(2 = answers.Texts.Where(Function(t) t.Contains("Кредитный договор успешно принят на обслуживание.")).Count(), String.Join(" | ", answers.Texts))
             End Using
+            Dim client = Rows(db.ConnectionString(), "RESIDENTS_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CStr(r("NAMER")) = "ООО «Заёмщик»")
+            For Each uk In Rows(db.ConnectionString(), "UK_SELECT", "@RESIDENT_ID", client("RESIDENT_ID")).Rows.Cast(Of DataRow)
+                Dim records = Rows(db.ConnectionString(), "PS_PEREVOD_SELECT", "@RESIDENT_ID", client("RESIDENT_ID"), "@PS_ID", uk("PS_ID")).Rows.Cast(Of DataRow).ToList()
+                seen.Add(CStr(uk("N_PS")) & " " & String.Join(" ", records.Select(Function(r) Convert.ToString(r("REGNB")) & " " & Convert.ToString(r("O_CLOSE")))))
+            Next
         Finally
             CloseMainWindow()
             IO.Directory.Delete(folder, True)
         End Try
-        Assert.Equal({"ООО «Заёмщик»", "7701234568", "KR-16", "90000.00", "45000.00", "Сведения о платежах",
-                      "ООО «Заёмщик»", "7701234568", "KR-16", "90000.00", "45000.00", "Сведения о платежах"}, seen.ToArray())
+        Dim regn = BCCAS.Current.Bank.REGNB
+        Assert.Equal({"ООО «Заёмщик»", "7701234568", "KR-16", "90000.00", "5000.00", "5", "978 45000.00", "2222/0000 01/12/2026 6.1.1", "ПД-1 45000.00", "ПД-2 500.00",
+                      "45000.00 276 Commerzbank AG COBADEFF DE89370400440532013000", "500.00    ", "Сведения о платежах",
+                      "ООО «Заёмщик»", "7701234568", "KR-16", "90000.00", "5000.00", "5", "978 45000.00", "2222/0000 01/12/2026 6.1.1", "ПД-1 45000.00", "ПД-2 500.00",
+                      "Сведения о платежах", nPS & " 2222/0000 6.1.1 " & regn & " ", "26020004/2222/0000/5/1 2222/0000 6.1.1 " & regn & " "}, seen.ToArray())
     End Sub
 End Class
