@@ -1344,8 +1344,8 @@ Public Class SqlStore
 
     ''' <summary>The columns of a VBK's transfer rows (XML_VBK_PS_PEREVOD) as its list names them, a contract's or a credit's:
     ''' the bank, the date it took the UK, the closing date and its basis.</summary>
-    Private Shared Function VbkTransferColumns(vbk As Dictionary(Of String, Object)) As String()
-        Return If(Normal(Cell(vbk, "IS_CONTRACT")) = "0", VbkCreditLists, VbkContractLists).Single(Function(l) l.Item2 = "XML_VBK_PS_PEREVOD").Item3.Split(" "c)
+    Private Shared Function VbkTransferColumns(contract As Boolean) As String()
+        Return If(contract, VbkContractLists, VbkCreditLists).Single(Function(l) l.Item2 = "XML_VBK_PS_PEREVOD").Item3.Split(" "c)
     End Function
 
     ''' <summary>XML_VBK_LOAD_VBK_CONTRACT_181_..., _CREDIT_..., _138_...: an electronic VBK (@XML_VBK, its file @FILENAME of
@@ -1372,7 +1372,8 @@ Public Class SqlStore
             row("PASPORT") = text(header, "Pasport") : row("BANK") = text(header, "Bank")
             row("RESIDENT") = text(r1, "Resident") : row("REG_NUM") = text(r1, "RegNum")
             row("INN") = If(inn.Contains("/"), inn.Remove(inn.IndexOf("/"c)), inn) : row("KPP") = If(inn.Contains("/"), inn.Substring(inn.IndexOf("/"c) + 1), "")
-            row("D_CLOSE") = XmlDay(text(last, If(contract, "D113", "D121"))) : row("O_CLOSE") = text(last, If(contract, "D114", "D122"))
+            Dim own = VbkTransferColumns(contract)
+            row("D_CLOSE") = XmlDay(text(last, own(2))) : row("O_CLOSE") = text(last, own(3))
             ' The staging row keeps the VBK's values as written (dates dd/mm/yyyy), as the review forms read them.
             row("DATE") = text(header, "Date") : row("INN_INN") = row("INN") : row("INN_KPP") = row("KPP") : row("REG_DATE") = text(r1, "RegDate")
             For Each tag In {"Subject", "Rajon", "Gorod", "NPunkt", "Ulica", "Dom", "Korpus", "Ofis", "Pasport0"}
@@ -1474,7 +1475,8 @@ Public Class SqlStore
                 keep(a.Name, a.Value)
             Next
         ElseIf name = "XML_VBK_PS_PEREVOD_INSERT" Then
-            keep("D_CLOSE", XmlDay(value(If(form = "F1_", "D113", "D121")))) : keep("O_CLOSE", value(If(form = "F1_", "D114", "D122")))
+            Dim own = VbkTransferColumns(form = "F1_")
+            keep("D_CLOSE", XmlDay(value(own(2)))) : keep("O_CLOSE", value(own(3)))
         End If
         ' Subsection III.II and section V (a contract's, XML_VBK_RV; a credit's, XML_VBK_RIV) have tables of their own.
         If name = "XML_VBK_SPR_CONFIRM_INSERT" AndAlso Normal(value("N_RAZDEL_VBK")) = "2" Then Return "XML_VBK_SPR_CONFIRM2_INSERT"
@@ -1498,7 +1500,7 @@ Public Class SqlStore
         If vbk IsNot Nothing Then
             Dim last = If(transfers Is Nothing, Nothing, transfers.Rows.LastOrDefault(Function(r) Normal(Cell(r, "XML_VBK_ID")) = Normal(Cell(vbk, "XML_VBK_ID"))))
             Dim lastCell = Function(c As String) If(last Is Nothing, DBNull.Value, Cell(last, c))
-            Dim nPS = TdsType.ToText(Cell(vbk, "PASPORT")), own = VbkTransferColumns(vbk)
+            Dim nPS = TdsType.ToText(Cell(vbk, "PASPORT")), own = VbkTransferColumns(Normal(Cell(vbk, "IS_CONTRACT")) <> "0")
             rs.Rows.Add({Cell(vbk, "IS_CONTRACT"), DBNull.Value, DBNull.Value, lastCell(own(3)), XmlDay(lastCell(own(2))), DBNull.Value, DBNull.Value, XmlDay(lastCell(own(1))),
                          XmlDay(Cell(vbk, "DATE")), nPS, If(nPS.Length > 21, CObj(CInt(nPS.Substring(21, 1))), DBNull.Value),
                          Cell(vbk, "RESIDENT"), Cell(vbk, "INN"), Cell(vbk, "KPP"), Cell(vbk, "REG_NUM"), DBNull.Value, DBNull.Value, DBNull.Value, DBNull.Value})
@@ -1555,7 +1557,7 @@ Public Class SqlStore
                 {"PARTNER_ID", NextId(partners, "PARTNER_ID")}, {"BANK_ID", passed("BANK_ID")}, {"RESIDENT_ID", client},
                 {"NAMEP", Cell(p, "D101")}, {"NAMES", Cell(p, "D102")}, {"KODS", Cell(p, "D103")}})
         Next
-        Dim transfers = table("PS_PEREVOD"), own = VbkTransferColumns(vbk)
+        Dim transfers = table("PS_PEREVOD"), own = VbkTransferColumns(Normal(Cell(vbk, "IS_CONTRACT")) <> "0")
         Dim records = table("XML_VBK_PS_PEREVOD").Rows.Where(Function(r) Normal(Cell(r, "XML_VBK_ID")) = Normal(Cell(vbk, "XML_VBK_ID"))).
             Select(Function(r) New Object() {Cell(r, own(0)), XmlDay(Cell(r, own(1))), XmlDay(Cell(r, own(2))), Cell(r, own(3))}).ToList()
         records.Add(New Object() {BankRegNumber(passed("BANK_ID")), If(given("D_OFORM_PEREVOD"), passed("D_OFORM_PEREVOD"), DBNull.Value), DBNull.Value, DBNull.Value})
