@@ -124,13 +124,15 @@ Public Class SqlStore
             If name = "PS_MOD_LOAD_SELNEZO" Then name = "UK_MOD_INSERT"
             ' A UK received from the client bank (PS_LOAD_SELNEZO) answers the PS_ID of the client's UK of its number (FindLoaded);
             ' a PD or currency operation received (SPR_CONFIRM_LOAD_SELNEZO, SPR_VAL_OPR_LOAD_SELNEZO) is kept as the client's under
-            ' the UK of its PS__N_PS (an operation's none when empty), as SPR_CONFIRM_INSERT and SPR_VAL_OPR_INSERT keep theirs. A UK
-            ' number the client does not hold (PS_ID 0; a PD's empty one too: a PD is kept per UK) is not taken: RC 10. The UK received
+            ' the UK of its PS__N_PS (an operation's none when empty), as SPR_CONFIRM_INSERT and SPR_VAL_OPR_INSERT keep theirs, with
+            ' the client programme's certificate id and row (ClientNumbers). A UK number the client does not hold (PS_ID 0; a PD's
+            ' empty one too: a PD is kept per UK) is not taken: RC 10. The UK received
             ' changes only the load date (D_LOAD) of the client's UK (procedures.tsv: PS by PS_ID): the UK's data stays the bank's.
             Dim received = name.EndsWith("_LOAD_SELNEZO")
             If received Then
                 FindLoaded(name, args)
                 If Normal(args.First(Function(a) a.Name.Equals("PS_ID", StringComparison.OrdinalIgnoreCase)).Value) = "0" Then Return StatusAnswer(10)
+                If name <> "PS_LOAD_SELNEZO" Then ClientNumbers(name.Replace("_LOAD_SELNEZO", ""), args)
                 If name = "PS_LOAD_SELNEZO" Then args.RemoveAll(Function(a) Not {"PS_ID", "UID"}.Contains(a.Name.ToUpperInvariant())) Else name = name.Replace("_LOAD_SELNEZO", "_INSERT")
             End If
             If name.StartsWith("XML_VBK_LOAD_VBK_") Then Return LoadVbk(name, args)
@@ -1167,6 +1169,25 @@ Public Class SqlStore
         If byPart Then Save()
         Return res
     End Function
+
+    ''' <summary>A PD or currency operation received from the client programme (SPR_CONFIRM_LOAD_SELNEZO, SPR_VAL_OPR_LOAD_SELNEZO)
+    ''' keeps the client's certificate id and row it sends (@SPR_ID, @NPP) as SPR_ID_SELNEZO and NPP_SELNEZO, the PD card's
+    ''' «Информация о документе в ВК УВЭД»; its SPR_ID and NPP are the bank's, numbered as its cards number them (NextNumber,
+    ''' a PD's per UK): the bank's certificate of that client certificate received before, else the next, and its next row.</summary>
+    Private Sub ClientNumbers(tableName As String, args As List(Of SqlArg))
+        Dim owner = args.Where(Function(a) {"BANK_ID", "RESIDENT_ID", If(tableName = "SPR_CONFIRM", "PS_ID", "")}.Contains(a.Name.ToUpperInvariant())).
+            Select(Function(a) New SqlArg With {.Name = a.Name, .Value = a.Value}).ToList()
+        For Each a In args.Where(Function(x) {"SPR_ID", "NPP"}.Contains(x.Name.ToUpperInvariant()))
+            a.Value = Typed(a.Name, a.Value) : a.Name &= "_SELNEZO"
+        Next
+        Dim client = args.FirstOrDefault(Function(a) a.Name.Equals("SPR_ID_SELNEZO", StringComparison.OrdinalIgnoreCase)), t As Table = Nothing
+        Dim passed = owner.ToDictionary(Function(a) a.Name, Function(a) a.Value, StringComparer.OrdinalIgnoreCase)
+        Dim kept = If(client Is Nothing OrElse Not tables.TryGetValue(tableName, t), Nothing,
+                      t.Rows.FirstOrDefault(Function(r) Matches(r, passed, t) AndAlso Normal(Cell(r, "SPR_ID_SELNEZO")) = Normal(client.Value)))
+        owner.Add(New SqlArg With {.Name = "SPR_ID", .Value = If(kept Is Nothing, CObj(NextNumber(tableName, "SPR_ID", owner).Status), Cell(kept, "SPR_ID"))})
+        args.Add(owner.Last())
+        args.Add(New SqlArg With {.Name = "NPP", .Value = NextNumber(tableName, "NPP", owner).Status})
+    End Sub
 
     ''' <summary>XML_LOAD_RESIDENTS, XML_LOAD_PS: the checks of a record of an АСВКБ file answer the record already kept
     ''' that it names, else 0 (a new one): the bank's client of the INN passed (and of the KPP, when passed), the UK of the
@@ -2860,18 +2881,22 @@ Public Class SqlStore
         If byUk = "1" OrElse byUk = "2" Then passed("FLAG_UK") = If(byUk = "1", 1, 0)
         ' @WITHOUT_CLOSE_PS "*" (16.5) the UK on register, as @FLAG_STATUS 1; PS_SELECT_FOR_CLOSE (16.3) lists only those.
         If take("WITHOUT_CLOSE_PS") = "*" OrElse name = "PS_SELECT_FOR_CLOSE" Then passed("FLAG_STATUS") = 1
-        For Each f In {"BLOCK_STATUS:BLOCK", "FLAG_DOGOVOR:DOG_ID", "FLAG_UK:PS_ID", "FLAG_SPD:SPR_ID", "FLAG_KOR:KOR", "FLAG_STATUS:D_CLOSE"}
+        ' The DT / form letters' (12.19, 12.20) «Только ДТ (СФ), которые перенесены в ВБК» (@FLAG_DT_VBK, @FLAG_STAT_VBK 1) those a
+        ' PD was made from (SPR_CONFIRM_PD_ID), «… по которым не предоставлены СПД» (@FLAG_DT_SPD, @FLAG_STAT_SPD 1) those whose PD
+        ' is in no certificate presented to the bank (its D_PRED_BANK, the letters' «Дата представления СПД в банк»).
+        For Each f In {"BLOCK_STATUS:BLOCK", "FLAG_DOGOVOR:DOG_ID", "FLAG_UK:PS_ID", "FLAG_SPD:SPR_ID", "FLAG_KOR:KOR", "FLAG_STATUS:D_CLOSE", "FLAG_DT_VBK:SPR_CONFIRM_PD_ID",
+                       "FLAG_STAT_VBK:SPR_CONFIRM_PD_ID", "FLAG_DT_SPD:SPR_CONFIRM_D_PRED_BANK", "FLAG_STAT_SPD:SPR_CONFIRM_D_PRED_BANK"}
             Dim column = f.Split(":"c)(1), v = take(f.Split(":"c)(0))
             If v Is Nothing Then Continue For
             ' A currency operation names its contract by number and date (N_DOG, D_DOG), not by DOG_ID.
             If column = "DOG_ID" AndAlso name = "SPR_VAL_OPR_SELECT_VO" Then column = "N_DOG"
-            Dim wanted = (v <> "0") Xor column = "D_CLOSE"
+            Dim wanted = (v <> "0") Xor {"D_CLOSE", "SPR_CONFIRM_D_PRED_BANK"}.Contains(column)
             Dim ps As Table = Nothing
             If column = "PS_ID" AndAlso name.StartsWith("DOGOVOR") AndAlso tables.TryGetValue("PS", ps) Then
                 Dim registered = New HashSet(Of String)(ps.Rows.Where(Function(x) has(x, "DOG_ID")).Select(Function(x) Normal(Cell(x, "DOG_ID"))))
                 rules.Add(Function(r) registered.Contains(Normal(Cell(r, "DOG_ID"))) = wanted)
             Else
-                rules.Add(Function(r) has(r, column) = wanted)
+                rules.Add(Function(r) If(column.StartsWith("SPR_CONFIRM_"), Not TypeOf Value(r, column) Is DBNull, has(r, column)) = wanted)
             End If
         Next
         Dim other = take("FLAG_OTHER_DOCUMENT"), direction = take("FLAG_DIRECTION")
@@ -3010,10 +3035,10 @@ Public Class SqlStore
         End If
         ' The ranges X_BEG..X_END and X_S..X_PO and the lists X_LIST, also of the mass windows' lists: PS_SELECT_FOR_CLOSE's UK
         ' numbers @N_PS_S..@N_PS_PO (16.3), PD_SELECT_FOR_SET_*'s PD dates @D_DOC_BEG..@D_DOC_END (16.6), the 173-FZ warnings'
-        ' @DAYS_BEFORE_S..@DAYS_BEFORE_PO, the FTS lists' (GTD_ and STAT_SELECT_FOR_REPORT, 11.30, 14.9) «Дата загрузки информации
-        ' из ФТС» @D_LOAD_BEG..@D_LOAD_END and «Дата ДТ» @D_DT_BEG..@D_DT_END («Дата статистической формы» @D_SF_*), read as the
-        ' row answers them. A text bound is its value's start (a UK number's first eight digits).
-        Dim fromFts = name.EndsWith("_SELECT_FOR_REPORT")
+        ' @DAYS_BEFORE_S..@DAYS_BEFORE_PO, the FTS lists' (GTD_ and STAT_SELECT_FOR_REPORT, 11.30, 14.9; the DT / form letters',
+        ' 12.19, 12.20) «Дата загрузки информации из ФТС» @D_LOAD_BEG..@D_LOAD_END and «Дата ДТ» @D_DT_BEG..@D_DT_END («Дата
+        ' статистической формы» @D_SF_*), read as the row answers them. A text bound is its value's start (a UK number's first eight digits).
+        Dim fromFts = name.EndsWith("_SELECT_FOR_REPORT") OrElse name.Contains("_ARJ_FTS_DETAILS_SELECT_UVED_ALL_")
         If joinedReport OrElse fromFts OrElse name.StartsWith("OPLATA_SELECT") OrElse (name.StartsWith("UVED_") AndAlso name.EndsWith("_LOG_SELECT")) OrElse name = "SPR_SELECT_BY_RESIDENT_ID" OrElse
            name.StartsWith("PS_SELECT_FOR_") OrElse name.StartsWith("PD_SELECT_FOR_") Then
             For Each k In passed.Keys.Where(Function(x) x.EndsWith("_BEG") OrElse x.EndsWith("_END") OrElse x.EndsWith("_LIST") OrElse x.EndsWith("_S") OrElse x.EndsWith("_PO")).ToList()
@@ -3191,10 +3216,11 @@ Public Class SqlStore
             Case "D_DT", "D_SF"
                 ' A DT's (statistical form's) date, the FTS lists' «Дата ДТ»: the date in its number (ND, REGNUM), as its PD keeps it.
                 Return DateInNumber(Cell(r, If(column.ToUpperInvariant() = "D_DT", "ND", "REGNUM")))
-            Case "SPR_CONFIRM_PD_ID"
-                ' A statistical form's PD (STAT_SELECT_FOR_REPORT): the PD that keeps the form's STAT_ID; a DT's (GTD_SELECT_FOR_REPORT) so its GTD_ID.
-                If r.ContainsKey("STAT_ID") Then Return Lookup("SPR_CONFIRM", "STAT_ID", Cell(r, "STAT_ID"), "PD_ID")
-                If r.ContainsKey("GTD_ID") Then Return Lookup("SPR_CONFIRM", "GTD_ID", Cell(r, "GTD_ID"), "PD_ID")
+            Case "SPR_CONFIRM_PD_ID", "SPR_CONFIRM_D_PRED_BANK"
+                ' A statistical form's PD (STAT_SELECT_FOR_REPORT): the PD that keeps the form's STAT_ID; a DT's (GTD_SELECT_FOR_REPORT) so its GTD_ID;
+                ' so the date its certificate was presented to the bank (the DT / form letters' D_PRED_BANK, 12.19, 12.20).
+                If r.ContainsKey("STAT_ID") Then Return Lookup("SPR_CONFIRM", "STAT_ID", Cell(r, "STAT_ID"), column.Substring(12))
+                If r.ContainsKey("GTD_ID") Then Return Lookup("SPR_CONFIRM", "GTD_ID", Cell(r, "GTD_ID"), column.Substring(12))
             Case "SPR_PS_ID"
                 ' A violation's UK, which the violation card keeps as PS_ID.
                 If r.ContainsKey("VIOLATION_ID") Then Return Cell(r, "PS_ID")

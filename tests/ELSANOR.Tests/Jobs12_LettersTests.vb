@@ -156,23 +156,49 @@ Public Class Jobs12_LettersTests
 
     ' 12.19, 12.20 Уведомления о ДТ / о статистических формах, поступивших из ФТС России: with the clients' DT and forms
     ' received as the FTS loaders (FrmGTD_ES, FrmSTAT_ES) store them, the windows list the clients (by their DT / forms) and
-    ' make the chosen client's notice of its DT / form.
+    ' make the chosen client's notice of its DT / form, with the day it was loaded («Дата загрузки»). The second client's DT
+    ' / form 115 made a PD, put in a certificate presented on 15.12.2026: «Только ДТ (СФ), которые перенесены в ВБК» lists
+    ' it alone, «… по которым не предоставлены СПД» the other alone; a load period of 2025 lists none.
     <Fact>
     Public Sub FtsNotices_MakeTheChosenClientsNotice()
-        ClientsWithUks("ООО «Таможня»", #10/31/2026#)
-        For Each client In {"ООО «Таможня»", "ООО «Таможня» 2"}
-            Dim nPc = "2603" & client.Length.ToString("0000") & "/1481/0000/1/1", nD = "10702010/101226/00000" & client.Length
-            Dim dt = Insert(db.ConnectionString(), "GTD_ARJ_FTS_DETAILS_INSERT", "@GTD_ARJ_FTS_DETAILS_ID", "@GTD_ID", "DT" & client.Length, "@N_ESDT", "1", "@D_ESDT", #12/10/2026#,
-                            "@NFILE_ESDT", "ESDT_" & client.Length, "@REZ_ESDT", "1", "@UID", BCCAS.Current.User.UID, "@N_PC", nPc, "@ND", nD, "@G221", "USD", "@G222", "1000", "@RC", 0)
-            Rows(db.ConnectionString(), "GTD_INSERT", "@GTD_ID", "DT" & client.Length, "@GTD_ARJ_FTS_DETAILS_ID", dt, "@ND", nD, "@N_PC", nPc, "@G011", "ИМ", "@G0121", "40",
+        Dim uk = ClientsWithUks("ООО «Таможня»", #10/31/2026#)(1)
+        For Each received In {("ООО «Таможня»", 13), ("ООО «Таможня» 2", 15), ("ООО «Таможня» 2", 115)}
+            Dim client = received.Item1, n = received.Item2
+            Dim nPc = "2603" & client.Length.ToString("0000") & "/1481/0000/1/1", nD = "10702010/101226/" & n.ToString("0000000")
+            Dim dt = Insert(db.ConnectionString(), "GTD_ARJ_FTS_DETAILS_INSERT", "@GTD_ARJ_FTS_DETAILS_ID", "@GTD_ID", "DT" & n, "@N_ESDT", "1", "@D_ESDT", #12/10/2026#,
+                            "@NFILE_ESDT", "ESDT_" & n, "@REZ_ESDT", "1", "@UID", BCCAS.Current.User.UID, "@N_PC", nPc, "@ND", nD, "@G221", "USD", "@G222", "1000", "@RC", 0)
+            Rows(db.ConnectionString(), "GTD_INSERT", "@GTD_ID", "DT" & n, "@GTD_ARJ_FTS_DETAILS_ID", dt, "@ND", nD, "@N_PC", nPc, "@G011", "ИМ", "@G0121", "40",
                  "@G221", "USD", "@G222", 1000D, "@GD1", #12/10/2026#, "@UID", BCCAS.Current.User.UID, "@RESIDENT_ID", 0, "@PS_ID", 0, "@RC", 0)
-            Dim form = Insert(db.ConnectionString(), "STAT_ARJ_FTS_DETAILS_INSERT", "@STAT_ARJ_FTS_DETAILS_ID", "@STAT_ID", "SF" & client.Length, "@N_ESSF", "1", "@D_ESSF", #12/10/2026#,
-                              "@NFILE_ESSF", "ESSF_" & client.Length, "@REZ_ESSF", "1", "@UID", BCCAS.Current.User.UID, "@REGNUM", "SF/" & client.Length, "@N_PC", nPc, "@RC", 0)
-            Rows(db.ConnectionString(), "STAT_INSERT", "@STAT_ID", "SF" & client.Length, "@STAT_ARJ_FTS_DETAILS_ID", form, "@UID", BCCAS.Current.User.UID, "@REGNUM", "SF/" & client.Length,
+            Dim form = Insert(db.ConnectionString(), "STAT_ARJ_FTS_DETAILS_INSERT", "@STAT_ARJ_FTS_DETAILS_ID", "@STAT_ID", "SF" & n, "@N_ESSF", "1", "@D_ESSF", #12/10/2026#,
+                              "@NFILE_ESSF", "ESSF_" & n, "@REZ_ESSF", "1", "@UID", BCCAS.Current.User.UID, "@REGNUM", "SF/" & n, "@N_PC", nPc, "@RC", 0)
+            Rows(db.ConnectionString(), "STAT_INSERT", "@STAT_ID", "SF" & n, "@STAT_ARJ_FTS_DETAILS_ID", form, "@UID", BCCAS.Current.User.UID, "@REGNUM", "SF/" & n,
                  "@N_PC", nPc, "@G07_KOD", "840", "@G07_STOIM", 500D, "@DATE_O", "10.12.2026", "@RESIDENT_ID", 0, "@PS_ID", 0, "@RC", 0)
+            If n <> 115 Then Continue For
+            ' Its PD as the loaders make them (SPR_CONFIRM_INSERT_FROM_GTD, _FROM_STAT), put in a certificate by the PD card.
+            Dim id = CInt(Rows(db.ConnectionString(), "UK_SELECT", "@PS_ID", uk).Rows(0)("RESIDENT_ID"))
+            For Each pd In {Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT_FROM_GTD", "@PD_ID", "@RESIDENT_ID", id, "@PS_ID", uk, "@GTD_ID", "DT" & n, "@ND", nD, "@N_PC", nPc,
+                                   "@G011", "ИМ", "@G221", "USD", "@G222", 1000D, "@UID", BCCAS.Current.User.UID, "@PD_VBK_ID", 0, "@PD_NEW_ID", 0),
+                            Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT_FROM_STAT", "@PD_ID", "@RESIDENT_ID", id, "@PS_ID", uk, "@STAT_ID", "SF" & n, "@REGNUM", "SF/" & n, "@N_PC", nPc,
+                                   "@G04", "ИМ", "@G07_KOD", "840", "@G07_STOIM", 500D, "@UID", BCCAS.Current.User.UID, "@PD_VBK_ID", 0, "@PD_NEW_ID", 0)}
+                Rows(db.ConnectionString(), "SPR_CONFIRM_UPDATE", "@PD_ID", pd, "@SPR_ID", 1, "@D_PRED_BANK", #12/15/2026#, "@UID", BCCAS.Current.User.UID, "@RC", 0)
+            Next
         Next
-        Assert.Contains("|10702010/101226/0000015|26030015/1481/0000/1/1|USD|1000|", Letter(Of FrmUVED_ALL_DT)("ООО «Таможня» 2"))
-        Assert.Contains("|SF/15|26030015/1481/0000/1/1|840|500|", Letter(Of FrmUVED_ALL_STAT)("ООО «Таможня» 2"))
+        Dim dts = Letter(Of FrmUVED_ALL_DT)("ООО «Таможня» 2"), forms = Letter(Of FrmUVED_ALL_STAT)("ООО «Таможня» 2")
+        Assert.Contains("|10702010/101226/0000015|26030015/1481/0000/1/1|USD|1000|", dts)
+        Assert.Contains("|SF/15|26030015/1481/0000/1/1|840|500|", forms)
+        ' DT / form 115: loaded today (its time too), its certificate presented on 15.12.2026.
+        Dim loaded = Text.RegularExpressions.Regex.Escape(Date.Today.ToString("dd.MM.yyyy")) & " \d+:\d\d:\d\d\|\|15\.12\.2026\|"
+        Assert.Matches("\|10702010/101226/0000115\|26030015/1481/0000/1/1\|USD\|1000\|\|10\.12\.2026 0:00:00\|-\|" & loaded, dts)
+        Assert.Matches("\|SF/115\|26030015/1481/0000/1/1\|840\|500\|10\.12\.2026\|\|\|" & loaded, forms)
+        Dim ticked = {Letter(Of FrmUVED_ALL_DT)("ООО «Таможня» 2", Sub(f) f.chkDTinVBK.Checked = True), Letter(Of FrmUVED_ALL_DT)("ООО «Таможня» 2", Sub(f) f.chkDTnoSPD.Checked = True),
+                      Letter(Of FrmUVED_ALL_STAT)("ООО «Таможня» 2", Sub(f) f.chkSTATinVBK.Checked = True), Letter(Of FrmUVED_ALL_STAT)("ООО «Таможня» 2", Sub(f) f.chkSTATnoSPD.Checked = True)}
+        Assert.Equal({"115", "15", "115", "15"}, ticked.Select(Function(x) String.Join(" ", Text.RegularExpressions.Regex.Matches(x, "\|(?:10702010/101226/0+|SF/)(\d+)\|").Cast(Of Text.RegularExpressions.Match).Select(Function(m) m.Groups(1).Value))))
+        Dim in2025 = Sub(f As Form)
+                         f.Controls.Find("txtD_LOAD_BEG", True).Single().Text = "01.01.2025"
+                         f.Controls.Find("txtD_LOAD_END", True).Single().Text = "31.12.2025"
+                     End Sub
+        Assert.Empty(MakeLetters(Of FrmUVED_ALL_DT)("ООО «Таможня» 2", in2025).Letters)
+        Assert.Empty(MakeLetters(Of FrmUVED_ALL_STAT)("ООО «Таможня» 2", in2025).Letters)
     End Sub
 
     ' 12.17 Уведомления о выявленных нарушениях: the chosen client's violation of the period chosen fills the table; 12.18

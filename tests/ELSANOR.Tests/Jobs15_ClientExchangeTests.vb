@@ -93,7 +93,8 @@ Public Class Jobs15_ClientExchangeTests
     ' counted for loading; loaded, each UK in it is the client's UK of its number, whatever id the client programme gave
     ' it (PS_LOAD_SELNEZO), and each UK's change (U_PS_MOD, PS_MOD_LOAD_SELNEZO) is kept among that UK's changes, as its
     ' card lists them; each row of a PD or currency operations certificate (SPR_CONFIRM_LOAD_SELNEZO, SPR_VAL_OPR_LOAD_SELNEZO)
-    ' is kept as the client's own PD or operation under the UK it names. A UK number the client does not hold is not taken.
+    ' is kept as the client's own PD or operation under the UK it names, in a certificate of the bank's numbering, with the
+    ' client programme's certificate id and row. A UK number the client does not hold is not taken.
     ' What is received is stamped with its load date: blue («загруженные и неавторизованные») in the registers until it is
     ' authorised, and found by the search's «Дата загрузки».
     <Fact>
@@ -191,10 +192,12 @@ Public Class Jobs15_ClientExchangeTests
                 Select(Function(r) String.Join(" ", {"N_UVED", "KODOP", "SUMP", "N_PS"}.Select(Function(c) Convert.ToString(r.Cells(c).Value)))).ToArray()
             ' Received, it reads loaded and not authorised: blue.
             Assert.Equal(Color.Blue, DirectCast(main.GetMDIForm(MDI.MDIForm.VO), FrmMDI_VO).GridVO.GetRowColor(0))
-            ' «Справки о валютных операциях»: certificate 21 received blue, its operation offered «Авторизовать документ»; authorised, both black.
+            ' «Справки о валютных операциях»: certificate 21 received blue as the bank's 1, its operation (the client programme's
+            ' certificate 21, row 1) offered «Авторизовать документ»; authorised, both black.
             Run(main, "mnuSprValOpr_Click")
             Dim svo = DirectCast(main.GetMDIForm(MDI.MDIForm.SVO), FrmMDI_SVO)
-            Assert.Equal({"21"}, CType(svo.GridSVO, DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) Convert.ToString(r.Cells("SPR_ID").Value)).ToArray())
+            Assert.Equal({"1"}, CType(svo.GridSVO, DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) Convert.ToString(r.Cells("SPR_ID").Value)).ToArray())
+            Assert.Equal({"21 1"}, CType(svo.GridVO, DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("SPR_ID_SELNEZO").Value & " " & r.Cells("NPP_SELNEZO").Value).ToArray())
             Assert.Equal(Color.Blue, svo.GridSVO.GetRowColor(0))
             Run(svo, "VOContextMenu_Opening", svo.VOContextMenu, New ComponentModel.CancelEventArgs())
             Assert.True(svo.VOMenuAuthorisation.Available AndAlso svo.VOMenuAuthorisation.Text = "Авторизовать документ", svo.VOMenuAuthorisation.Text)
@@ -210,15 +213,16 @@ Public Class Jobs15_ClientExchangeTests
             Run(main, "mnuPD_Click")
             Dim pd = DirectCast(main.GetMDIForm(MDI.MDIForm.PD), FrmMDI_PD).Table
             Assert.Equal({Color.Blue, Color.Blue}, CType(pd, DataGridView).Rows.Cast(Of DataGridViewRow).Where(Function(r) CInt(r.Cells("RESIDENT_ID").Value) = client).Select(Function(r) pd.GetRowColor(r.Index)))
-            ' The toolbar's «Изменить» on the first opens its card with its fields and its certificate's, «Дата загрузки» today and «Авторизовать» offered.
+            ' The toolbar's «Изменить» on the first opens its card with its fields and its certificate's (the bank's 1), «Дата загрузки» today,
+            ' «Авторизовать» offered and the client programme's certificate 11 and row 1 («Информация о документе в ВК УВЭД»).
             CType(pd, DataGridView).CurrentCell = CType(pd, DataGridView).Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("RESIDENT_ID").Value) = client AndAlso Convert.ToString(r.Cells("N_GTD").Value) = "10702010/010124/0000001").Cells("N_GTD")
             MDI.SelectDocument(MDI.MDIForm.PD)
             Dim pdCard As String = Nothing
-            Using answers = New ModalAnswers().Answer(Of FrmPDD)(Sub(d) pdCard = String.Join(" | ", d.Text, d.cmbNumberSpravki.Text, d.tbNPP_First.Text, d.tbNPP_Last.Text, d.tbNPP.Text, d.tbN_GTD.Text, d.tbD_DOC.Text, Left(d.tbD_LOAD.Text, 10), d.BtnAutor.Text, d.BtnAutor.Enabled))
+            Using answers = New ModalAnswers().Answer(Of FrmPDD)(Sub(d) pdCard = String.Join(" | ", d.Text, d.cmbNumberSpravki.Text, d.tbNPP_First.Text, d.tbNPP_Last.Text, d.tbNPP.Text, d.tbN_GTD.Text, d.tbD_DOC.Text, Left(d.tbD_LOAD.Text, 10), d.BtnAutor.Text, d.BtnAutor.Enabled, d.tbSPR_ID_SELNEZO.Text, d.tbNPP_SELNEZO.Text))
                 Run(main, "toolActions_ItemClicked", main.toolActions, New ToolStripItemClickedEventArgs(main.btnEdit))
                 Assert.Empty(answers.Texts)
             End Using
-            Assert.Equal(String.Join(" | ", "Редактирование подтверждающего документа", "11", "1", "2", "1", "10702010/010124/0000001", "10.01.2024", Today.ToString("dd.MM.yyyy"), "Авторизовать", True), pdCard)
+            Assert.Equal(String.Join(" | ", "Редактирование подтверждающего документа", "1", "1", "2", "1", "10702010/010124/0000001", "10.01.2024", Today.ToString("dd.MM.yyyy"), "Авторизовать", True, "11", "1"), pdCard)
             Run(main, "mnuSprConfirm_Click")
             For i = 0 To spd.GridPD.RowCount - 1
                 spd.GridPD.CurrentCell = CType(spd.GridPD, DataGridView).Rows(i).Cells("N_GTD")
@@ -254,7 +258,7 @@ Public Class Jobs15_ClientExchangeTests
         Assert.Contains("УК № 26129999/1481/0000/2/1 - не принят (код ", protocol)
         Assert.Contains("Справка о ПД ID 12 - не принята (код ", protocol)
         Assert.Contains("Справка о ПД ID 13 - не принята (код 10)", protocol)
-        Assert.Equal({"11"}, certificates)
+        Assert.Equal({"1"}, certificates)
         ' The currency operation received (its number, code and sum), under its UK.
         Assert.Equal({"5 10100 150,5 " & nCredit}, operations)
         ' The UK cards' «Сведения о внесении изменений»: the change received, with its number, date and document.
