@@ -822,7 +822,7 @@ Public Class FrmGTD_ARJ_SECOND_SEND
                 sKvitPath = TbFilePathToKVIT.Text.Trim & "\" & sKvitName
                 Dim fs As New System.IO.FileStream(sKvitPath, System.IO.FileMode.OpenOrCreate, System.IO.FileAccess.Write)
                 Try
-                    fs.Write(bArr, 0, CInt(lLen))
+                    fs.Write(bArr, 0, CInt(lLen) + 1)
                 Catch exp As System.IO.IOException
                     bArr = Nothing
                     MsgBox("Ошибка при записи файла с квитанцией на диск:" _
@@ -843,7 +843,7 @@ Public Class FrmGTD_ARJ_SECOND_SEND
                 sKvitPath = TbFilePathToKVIT.Text.Trim & "\" & sKvitName
                 Dim fs As New System.IO.FileStream(sKvitPath, System.IO.FileMode.OpenOrCreate, System.IO.FileAccess.Write)
                 Try
-                    fs.Write(bArr, 0, CInt(lLen))
+                    fs.Write(bArr, 0, CInt(lLen) + 1)
                 Catch exp As System.IO.IOException
                     bArr = Nothing
                     MsgBox("Ошибка при записи файла с квитанцией на диск:" _

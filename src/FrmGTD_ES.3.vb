@@ -365,9 +365,9 @@ Partial Public Class FrmGTD_ES
         '*********************************************************************************** Считываем квитанцию в БИНАРНЫЙ ФАЙЛ **************
         ReDim binaryByte(0)
         fl = New FileStream(sFullFileName, FileMode.OpenOrCreate, FileAccess.Read)
-        ' ReDim takes an upper bound, so the array holds fl.Length + 1 bytes. A 500-byte receipt
-        ' gives 501 bytes, the last one zero, and the whole array is sent as @KVIT.
-        ReDim binaryByte(CInt(fl.Length))
+        ' ReDim takes an upper bound, so the array holds exactly the fl.Length bytes of the receipt,
+        ' and the whole array is sent as @KVIT.
+        ReDim binaryByte(CInt(fl.Length) - 1)
         Try
             fl.Read(binaryByte, 0, CInt((fl.Length)))
         Catch IO_Ex As IOException

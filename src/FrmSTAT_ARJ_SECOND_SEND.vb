@@ -774,7 +774,7 @@ Public Class FrmSTAT_ARJ_SECOND_SEND
                 ' receipt, and the success message is still shown at the end.
                 Try
                     ' Записываем массив байтов в файл
-                    ForAFB.Write(KVITFTS, 0, UBoundKVIT)
+                    ForAFB.Write(KVITFTS, 0, UBoundKVIT + 1)
                 Catch Er As IOException
                     KVITFTS = Nothing
                     MsgBox("Ошибка при записи файла с квитанцией на диск:" & Chr(13) & Chr(10) & DS_STAT.Tables(0).Rows(i).Item("KVIT_FILENAME").ToString & _
@@ -799,7 +799,7 @@ Public Class FrmSTAT_ARJ_SECOND_SEND
                     FileAccess.Write)
                 Try
                     ' Записываем массив байтов в файл
-                    ForAFB.Write(KVITFTS, 0, UBoundKVIT)
+                    ForAFB.Write(KVITFTS, 0, UBoundKVIT + 1)
                 Catch Er As IOException
                     KVITFTS = Nothing
                     MsgBox("Ошибка при записи файла с квитанцией на диск:" & Chr(13) & Chr(10) & DS_DETAILS.Tables(0).Rows(i).Item("KVIT_FILENAME").ToString & _

@@ -154,7 +154,6 @@ Public Class SqlStore
             ' VK_INFORMER_SELECT's second set (D_FINISH, read as the analysis time) is the finish of the bank's last analysis.
             If name = "VK_INFORMER_SELECT" Then args.Add(New SqlArg With {.Name = "D_FINISH", .Value = LastAnalysis(args)})
             If name = "DOGOVOR_SELECT_LIST_OPLATA" OrElse name = "UK_OPLATA_SELECT" OrElse name = "CRP_VBK_OPLATA_138" OrElse name = "UK_PD_SELECT" Then Return PaymentsOf(name, args)
-            If name = "GTD_KVIT_SELECT" OrElse name = "STAT_KVIT_SELECT" Then Return FtsReceipts(name, args)
             If name = "XML_VBK_ZAPROS_DFMVK_LOAD_KVIT" OrElse name = "XML_VBK_ZAPROS_DFMVK_DETAILS_LOAD_KVIT" Then Return VbkRequestReceipt(name, args)
             If name.EndsWith("_LOG_USERS_SELECT") Then Return LogUsers(name.Substring(0, name.Length - "_USERS_SELECT".Length), args)
             Dim journal = EventLog(name, args)
@@ -175,10 +174,12 @@ Public Class SqlStore
             If name.EndsWith("_FILL_PREVIOUS") Then Return FilledFromPrevious(name.Substring(0, name.Length - "_FILL_PREVIOUS".Length), args)
             If name = "F664_PERIOD_TUNER_SELECT_PREV" Then Return EarlierPeriods(args)
             ' A VBK logged as sent to the Bank of Russia is stamped with the time it was logged, a statistical form or DT received
-            ' from the FTS (STAT_INSERT, GTD_INSERT) or a record received from the client bank (*_LOAD_SELNEZO) with the time it is stored (D_LOAD).
+            ' from the FTS (STAT_INSERT, GTD_INSERT) or a record received from the client bank (*_LOAD_SELNEZO) with the time it is stored (D_LOAD),
+            ' a message received from the FTS (*_ARJ_FTS_DETAILS_INSERT) with the time it is loaded (D_LOAD_FROM_FTS, «Дата последней загрузки ЭС»).
             ' A notice logged in a journal of letters and notices (UVED_*_LOG_INSERT) is stamped with the time it is made when its generator passes none.
             If name.StartsWith("UVED_") AndAlso name.EndsWith("_LOG_INSERT") AndAlso Not args.Any(Function(a) a.Name.Equals("DATE_MAKE", StringComparison.OrdinalIgnoreCase)) Then args.Add(New SqlArg With {.Name = "DATE_MAKE", .Value = Now})
-            Dim stamp = If(name = "SEND_LOG_VBK_4212U_INSERT", "D_SEND", If(name = "STAT_INSERT" OrElse name = "GTD_INSERT" OrElse received, "D_LOAD", Nothing))
+            Dim stamp = If(name = "SEND_LOG_VBK_4212U_INSERT", "D_SEND", If(name = "STAT_INSERT" OrElse name = "GTD_INSERT" OrElse received, "D_LOAD",
+                                                                        If(name.EndsWith("_ARJ_FTS_DETAILS_INSERT"), "D_LOAD_FROM_FTS", Nothing)))
             If stamp IsNot Nothing AndAlso Not args.Any(Function(a) a.Name.Equals(stamp, StringComparison.OrdinalIgnoreCase)) Then args.Add(New SqlArg With {.Name = stamp, .Value = Now})
             If name = "GTD_INSERT" Then Return GtdInsert(args)
             If name.StartsWith("XML_VBK_") AndAlso Not name.StartsWith("XML_VBK_ZAPROS") AndAlso (name.EndsWith("_INSERT") OrElse name = "XML_VBK_UPDATE") Then name = VbkSections(name, args)
@@ -2066,23 +2067,6 @@ Public Class SqlStore
         Return Nothing
     End Function
 
-    ''' <summary>GTD_KVIT_SELECT, STAT_KVIT_SELECT: the receipts made for the DT (statistical form) messages received from the
-    ''' FTS, that is the bank's received messages (GTD_ARJ_FTS_DETAILS, STAT_ARJ_FTS_DETAILS) with a receipt stored
-    ''' (KVIT_FILENAME, the file KVIT answered as KVIT_FILE).</summary>
-    Private Function FtsReceipts(name As String, args As List(Of SqlArg)) As CallResult
-        Dim bank = Normal(args.First(Function(a) a.Name.Equals("BANK_ID", StringComparison.OrdinalIgnoreCase)).Value)
-        Dim received As Table = Nothing
-        If Not tables.TryGetValue(If(name.StartsWith("GTD"), "GTD", "STAT") & "_ARJ_FTS_DETAILS", received) Then received = New Table()
-        Dim res As New CallResult()
-        Dim rs As New ResultSet()
-        rs.Columns.AddRange(procs(name).Sets(0))
-        For Each r In received.Rows.Where(Function(x) Normal(Cell(x, "BANK_ID")) = bank AndAlso TdsType.ToText(Cell(x, "KVIT_FILENAME")).Trim() <> "")
-            rs.Rows.Add(rs.Columns.Select(Function(c) If(c = "KVIT_FILE", Cell(r, "KVIT"), Cell(r, c))).ToArray())
-        Next
-        res.Sets.Add(rs)
-        Return res
-    End Function
-
     ''' <summary>XML_VBK_ZAPROS_DFMVK_LOAD_KVIT (an ES of non-acceptance of an archive of VBK requests) and
     ''' XML_VBK_ZAPROS_DFMVK_DETAILS_LOAD_KVIT (a conclusion on one request's VBK): the receipt is kept on the bank's archive
     ''' (request) of that file name and size, the last sent, which the answer names (@ARJ_FILEPATH, @VBK_FILEPATH: the
@@ -2922,6 +2906,17 @@ Public Class SqlStore
             Dim spec = entry.Value.Split("|"c), asked = take(spec(0))
             If asked IsNot Nothing Then rules.Add(Function(r) If(StatusName(spec, Cell(r, spec(0))), Normal(Cell(r, spec(0)))) = If(StatusName(spec, asked), asked))
         Next
+        ' A filter sent under an answer column joined from another table (NAME=TABLE.COLUMN, no column of the rows: the receipts'
+        ' lists' «Статус архивного файла» @STATUS_CHECK, their archive's) keeps the rows that answer it; those lists' «Квитанции,
+        ' не включенные в архивный файл» (@PR_NO_ARJ '*') the receipts of no archive (Joined).
+        Dim listing As ProcInfo = Nothing
+        If procs.TryGetValue(name, listing) Then
+            For Each answered In listing.Aliases.Where(Function(x) x.Value.Contains(".") AndAlso passed.ContainsKey(x.Key)).ToList()
+                Dim asked = take(answered.Key)
+                If asked IsNot Nothing Then rules.Add(Function(r) Normal(Value(r, answered.Value)) = asked)
+            Next
+        End If
+        If take("PR_NO_ARJ") = "*" Then rules.Add(Function(r) TypeOf Value(r, name.Replace("KVIT_SELECT", "ARJ_BANK_ID")) Is DBNull)
         ' VIDOP_SELECT @TYPE (Read_VIDOP_DS_2): 1 the operation codes used in payments under contracts, 2 under credit agreements,
         ' leaving out those whose flag the codes' tuner (FrmTunerVIDOP: KODOP_FOR_KONTRAKT, KODOP_FOR_KREDIT) removed; 0 all.
         If name = "VIDOP_SELECT" Then
@@ -3011,9 +3006,11 @@ Public Class SqlStore
         ' The ranges X_BEG..X_END and X_S..X_PO and the lists X_LIST, also of the mass windows' lists: PS_SELECT_FOR_CLOSE's UK
         ' numbers @N_PS_S..@N_PS_PO (16.3), PD_SELECT_FOR_SET_*'s PD dates @D_DOC_BEG..@D_DOC_END (16.6), the 173-FZ warnings'
         ' @DAYS_BEFORE_S..@DAYS_BEFORE_PO, the FTS lists' (GTD_ and STAT_SELECT_FOR_REPORT, 11.30, 14.9) «Дата загрузки информации
-        ' из ФТС» @D_LOAD_BEG..@D_LOAD_END and «Дата ДТ» @D_DT_BEG..@D_DT_END («Дата статистической формы» @D_SF_*), read as the
-        ' row answers them. A text bound is its value's start (a UK number's first eight digits).
-        Dim fromFts = name.EndsWith("_SELECT_FOR_REPORT")
+        ' из ФТС» @D_LOAD_BEG..@D_LOAD_END and «Дата ДТ» @D_DT_BEG..@D_DT_END («Дата статистической формы» @D_SF_*), the receipts'
+        ' lists' (GTD_ and STAT_KVIT_SELECT, 14.5, 14.8) «Дата создания файла ЭС» @D_ESDT_BEG..@D_ESDT_END (@D_ESSF_*) and «Дата
+        ' последней загрузки ЭС» @D_LOAD_FROM_FTS_BEG..@D_LOAD_FROM_FTS_END, read as the row answers them. A text bound is its
+        ' value's start (a UK number's first eight digits).
+        Dim fromFts = name.EndsWith("_SELECT_FOR_REPORT") OrElse name = "GTD_KVIT_SELECT" OrElse name = "STAT_KVIT_SELECT"
         If joinedReport OrElse fromFts OrElse name.StartsWith("OPLATA_SELECT") OrElse (name.StartsWith("UVED_") AndAlso name.EndsWith("_LOG_SELECT")) OrElse name = "SPR_SELECT_BY_RESIDENT_ID" OrElse
            name.StartsWith("PS_SELECT_FOR_") OrElse name.StartsWith("PD_SELECT_FOR_") Then
             For Each k In passed.Keys.Where(Function(x) x.EndsWith("_BEG") OrElse x.EndsWith("_END") OrElse x.EndsWith("_LIST") OrElse x.EndsWith("_S") OrElse x.EndsWith("_PO")).ToList()
@@ -3195,6 +3192,10 @@ Public Class SqlStore
                 ' A statistical form's PD (STAT_SELECT_FOR_REPORT): the PD that keeps the form's STAT_ID; a DT's (GTD_SELECT_FOR_REPORT) so its GTD_ID.
                 If r.ContainsKey("STAT_ID") Then Return Lookup("SPR_CONFIRM", "STAT_ID", Cell(r, "STAT_ID"), "PD_ID")
                 If r.ContainsKey("GTD_ID") Then Return Lookup("SPR_CONFIRM", "GTD_ID", Cell(r, "GTD_ID"), "PD_ID")
+            Case "GTD_ARJ_BANK_ID", "STAT_ARJ_BANK_ID"
+                ' A message received from the FTS (the receipts' lists, 14.5, 14.8): the bank's archive whose file list
+                ' (*_ARJ_BANK_DETAILS) holds its receipt (KVIT_FILENAME), as the re-send finds an archive's receipts.
+                If r.ContainsKey("KVIT_FILENAME") Then Return Lookup(column.Replace("_ID", "_DETAILS"), "FILENAME", Cell(r, "KVIT_FILENAME"), column)
             Case "SPR_PS_ID"
                 ' A violation's UK, which the violation card keeps as PS_ID.
                 If r.ContainsKey("VIOLATION_ID") Then Return Cell(r, "PS_ID")
@@ -3547,15 +3548,19 @@ Public Class SqlStore
     ''' archive's (the journals' combos, Frm4512U_ESVT_JOURNAL.vb:59-62, Frm788P_ZAPROS_JOURNAL.vb:81-84,
     ''' Frm4498U_ARHOS_JOURNAL.vb:68-70), a 4498-У message's (Frm4498U_ARHOS_JOURNAL_DETAILS.vb:46-47: any receipt the second),
     ''' a 4512-У and 788-П message's (their details' combos, Frm4512U_ESVT_JOURNAL_DETAILS.vb:39-43; a 788-П query's its own,
-    ''' applied after) and an FNS receipt's (Frm4512U_ESVT_JOURNAL_KVIT_RECEIVE.vb:657). Keyed by the name column, or by a part
-    ''' of the procedure's name and the column.</summary>
+    ''' applied after), an FNS receipt's (Frm4512U_ESVT_JOURNAL_KVIT_RECEIVE.vb:657), and in the FTS receipts' lists their
+    ''' archive's status (FrmGTD_KVIT_UNLOAD.vb:45-48; an archive is kept with one, Call) and whether the receipt's file is kept
+    ''' («*», as the program marks a file present: PR_UKEP). Keyed by the name column, or by a part of the procedure's name and
+    ''' the column (the name column may be the code's own).</summary>
     Private Shared ReadOnly StatusNames As New Dictionary(Of String, String) From {
         {"PR_KVITOK_NAME", "PR_KVITOK|=Отправлен|0=Отправлен|1=Принят|2=Не принят"},
         {"KVIT_REZ_ARH_DESCR", "KVIT_REZ_ARH|=Отправлен|0=Отправлен|1=Принят|2=Не принят"},
         {"KVIT_REZ_ES_DESCR", "KVIT_REZ_ES|=Отправлено, ожидает ИЭС о принятии ( об отказе в принятии )|*=Получено ИЭС о принятии ( об отказе в принятии )"},
         {"_DETAILS_SELECT_BY_FILE_ID STATUS_CHECK_DESCR", "STATUS_CHECK|=Отправлено (ожидает квитанции о принятии/непринятии)|1=Получена квитанция о непринятии|0=Получена квитанция о принятии"},
         {"P788_QUERY_ARJ_DETAILS_ STATUS_CHECK_DESCR", "STATUS_CHECK|=Отправлено (ожидается ЭС / Уведомление)|1=Получено Уведомление|0=Получено ЭС"},
-        {"_WITH_KVIT_FNS STATUS_CHECK_DESCR", "STATUS_CHECK|0=Квитанция получена из ФНС России"}}
+        {"_WITH_KVIT_FNS STATUS_CHECK_DESCR", "STATUS_CHECK|0=Квитанция получена из ФНС России"},
+        {"_KVIT_SELECT STATUS_CHECK", "STATUS_CHECK|0=Отправлен|1=Принят|2=Не принят"},
+        {"_KVIT_SELECT KVIT", "KVIT|*=*"}}
 
     ''' <summary>The name a status code has in a StatusNames list (its parts after the code column), Nothing when unnamed.</summary>
     Private Shared Function StatusName(spec As String(), v As Object) As String

@@ -17,7 +17,7 @@ Public Class Jobs14_FtsTests
     End Function
 
     ''' <summary>An ES of 1459-П about one DT, named and laid out as FTS sends it (ESDT_BNK).</summary>
-    Private Shared Function GtdEs(folder As String, nEs As Long, regn As String, nPc As String, inn As String) As String
+    Friend Shared Function GtdEs(folder As String, nEs As Long, regn As String, nPc As String, inn As String) As String
         Dim today = Date.Today
         Dim nd = "10702070/" & today.AddDays(-3).ToString("ddMMyy") & "/" & (nEs Mod 10000000).ToString("0000000")
         Dim name = "DT" & nd.Replace("/", "_") & "_B_" & regn & "_0000_" & today.ToString("yy") & nEs.ToString("0000000000") & ".xml"
@@ -372,13 +372,14 @@ Public Class Jobs14_FtsTests
                 Assert.Contains(answers.Texts, Function(t) t.Contains("Изменения внесены в базу данных."))
             End Using
             ' «Повторная отправка»: the archive kept, chosen in its list of the bank's archives, is offered to have its
-            ' receipts restored into the receipts folder; «Да» writes there the receipt of a DT's ES that Приём ЭС kept and
-            ' «Формирование архивных файлов» listed in this archive, not another kept receipt, and the grid lists it.
+            ' receipts restored into the receipts folder; «Да» writes there the receipt of a DT's ES that Приём ЭС kept (the
+            ' file as it is) and «Формирование архивных файлов» listed in this archive, byte for byte, not another kept
+            ' receipt, and the grid lists it.
             Dim receipts = NewFolder("kvit_"), listed As New List(Of String)
             Dim kvit = "FT10702070_050124_" & tag & "0001_B_1000_0000_24" & (Date.Now.Ticks Mod 9000000000L + 1000000000L).ToString() & ".xml"
             For Each name In {kvit, kvit.Replace(tag & "0001", tag & "0002")}
                 Dim es = Insert(db.ConnectionString(), "GTD_ARJ_FTS_DETAILS_INSERT", "@GTD_ARJ_FTS_DETAILS_ID", "@NFILE_ESDT", "D" & name.Substring(1), "@REZ_ESDT", "0")
-                Insert(db.ConnectionString(), "GTD_ARJ_FTS_DETAILS_UPDATE", "@RC", "@GTD_ARJ_FTS_DETAILS_ID", es, "@KVIT_FILEPATH", Path.Combine(Path.GetTempPath(), name), "@KVIT_FILENAME", name, "@KVIT", Text.Encoding.ASCII.GetBytes("<KVIT_ESDT_BNK/>" & ChrW(0)))
+                Insert(db.ConnectionString(), "GTD_ARJ_FTS_DETAILS_UPDATE", "@RC", "@GTD_ARJ_FTS_DETAILS_ID", es, "@KVIT_FILEPATH", Path.Combine(Path.GetTempPath(), name), "@KVIT_FILENAME", name, "@KVIT", Text.Encoding.ASCII.GetBytes("<KVIT_ESDT_BNK/>"))
             Next
             Insert(db.ConnectionString(), "GTD_ARJ_BANK_DETAILS_INSERT", "@RC", "@GTD_ARJ_BANK_ID", kept, "@FILENAME", kvit)
             Using answers = New ModalAnswers().Answer(Of FrmGTD_ARJ_JOURNAL)(
@@ -396,6 +397,7 @@ Public Class Jobs14_FtsTests
                 Assert.Contains(answers.Texts, Function(t) t.Contains("Вы действительно хотите выгрузить из базы данных квитанции в каталог: " & receipts))
             End Using
             Assert.Equal({kvit}, Directory.GetFiles(receipts).Select(Function(x) Path.GetFileName(x)).ToArray())
+            Assert.Equal(Text.Encoding.ASCII.GetBytes("<KVIT_ESDT_BNK/>"), File.ReadAllBytes(Path.Combine(receipts, kvit)))
             Assert.Equal({kvit}, listed.ToArray())
         Finally
             CloseMainWindow()
@@ -460,8 +462,9 @@ Public Class Jobs14_FtsTests
         End Try
         Assert.Equal("1", shown)
         Assert.Equal(notice, CStr(Rows(db.ConnectionString(), "STAT_ARJ_BANK_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("FILE_ID").ToString() = CStr(id))("KVIT_FILENAME")))
-        ' «Да» restores the archive's receipt into the receipts folder, and the grid lists it.
+        ' «Да» restores the archive's receipt into the receipts folder, byte for byte, and the grid lists it.
         Assert.Equal({kvit}, Directory.GetFiles(receipts).Select(Function(x) Path.GetFileName(x)).ToArray())
+        Assert.Equal(Text.Encoding.ASCII.GetBytes("<KVIT_ESSF_ARJ/>"), File.ReadAllBytes(Path.Combine(receipts, kvit)))
         Assert.Equal({kvit}, listed.ToArray())
     End Sub
 
