@@ -486,7 +486,10 @@ Public Class SqlStore
             If current IsNot Nothing AndAlso verb <> "SELECT" AndAlso verb <> "SEL" Then Audit(tableName, verb, current, passed)
             If name = "LOG_IN_OUT_SELECT" AndAlso res.Sets.Count > 0 Then CodeNames(res.Sets(0))
             If name = "XML_VBK_ZAPROS_DFMVK_SELECT" AndAlso selected IsNot Nothing Then VbkRequestArchiveStatus(res.Sets(0), selected, passed)
-            If name.StartsWith("PS_SELECT_UVED_SALDO") AndAlso selected IsNot Nothing Then UkSaldoLetters(name, res.Sets(0), selected, passed)
+            If name.StartsWith("PS_SELECT_UVED_") AndAlso selected IsNot Nothing Then UkSaldoLetters(res.Sets(0), selected, passed)
+            ' A summary list of letters (*_SELECT_UVED_* counting the client's payments, UK, DT or forms: X_COUNT, the UK's COUNT_PS)
+            ' lists each client once, its letter covering all the client's records (its window reads them with _FOR_RESIDENT / _LIST_PS).
+            If name.Contains("_SELECT_UVED_") AndAlso selected IsNot Nothing Then OnePer(res.Sets(0), res.Sets(0).Columns.FindIndex(Function(c) c.EndsWith("_COUNT") OrElse c = "COUNT_PS"), selected.Select(Function(r) Normal(Cell(r, "RESIDENT_ID"))).ToList())
             If (name = "SPR_CONFIRM_SELECT_SPD" OrElse name = "SPR_VAL_OPR_SELECT_SVO" OrElse name = "SPR_CONFIRM_SELECT_HEADER_SPR") AndAlso res.Sets.Count > 0 Then OnePerCertificate(res.Sets(0), name.StartsWith("SPR_CONFIRM"))
             ' An electronic copy's NAME_PATH_URL, as its lists show it: the path or URL, else the name of the file kept here.
             If tableName = "GRAFIC_FILES" AndAlso res.Sets.Count > 0 Then
@@ -2300,26 +2303,24 @@ Public Class SqlStore
             Function(x) Normal(Value(x, key)) = Normal(Cell(r, key)) AndAlso (TypeOf calc Is DBNull OrElse TypeOf Cell(x, dated) Is DBNull OrElse TdsType.ToDate(Cell(x, dated)).Date <= TdsType.ToDate(calc).Date)).ToList()
     End Function
 
-    ''' <summary>The letters with the saldo of UK (12.14), of the UK @SALDO keeps (Filtered): PS_SELECT_UVED_SALDO_LIST_PS answers
-    ''' each UK's Settlement sums as of @D_CALC, SUM_ZACH the credits (G3), SUM_SPIS the debits (G4), SPR_CONFIRM_PLUS the PD that
-    ''' raise the saldo (G6 + G7), _MINUS those that lower it (G5 + G8), and SALDO; PS_SELECT_UVED_SALDO a row a client, COUNT_PS
-    ''' the UK of its letter, COUNT_PS_EQ_NULL / _GT_NULL / _LT_NULL those of a zero, positive, negative saldo.</summary>
-    Private Sub UkSaldoLetters(name As String, rs As ResultSet, selected As List(Of Dictionary(Of String, Object)), passed As Dictionary(Of String, Object))
+    ''' <summary>The letters of UK (PS_SELECT_UVED_*), of the UK @SALDO keeps (Filtered): each UK's Settlement sums as of @D_CALC
+    ''' where the list answers them, SALDO (12.14's PS_SELECT_UVED_SALDO_LIST_PS, 12.15's PS_SELECT_UVED_ENDPS, 12.16's
+    ''' _ALL_ENDPS_LIST_PS), 12.14's SUM_ZACH the credits (G3), SUM_SPIS the debits (G4), SPR_CONFIRM_PLUS the PD that raise the
+    ''' saldo (G6 + G7), _MINUS those that lower it (G5 + G8); on its client's row (OnePer) COUNT_PS_EQ_NULL / _GT_NULL / _LT_NULL
+    ''' the client's UK of a zero, positive, negative saldo.</summary>
+    Private Sub UkSaldoLetters(rs As ResultSet, selected As List(Of Dictionary(Of String, Object)), passed As Dictionary(Of String, Object))
         Dim calc = If(passed.ContainsKey("D_CALC"), passed("D_CALC"), DBNull.Value)
         Dim sums = selected.Select(Function(r) Settlement(r, "PS_ID", calc, False)).ToList()
         Dim client = Function(i As Integer) Normal(Cell(selected(i), "RESIDENT_ID"))
-        For i = rs.Rows.Count - 1 To 0 Step -1
+        For i = 0 To rs.Rows.Count - 1
             Dim s = sums(i), row = rs.Rows(i), at = i
-            Dim put = Sub(c As String, v As Object) row(rs.Columns.IndexOf(c)) = v
-            If name.EndsWith("_LIST_PS") Then
-                put("SUM_ZACH", s("SUM_OPL_G3")) : put("SUM_SPIS", s("SUM_OPL_G4")) : put("SALDO", s("SUM_SALDO"))
-                put("SPR_CONFIRM_PLUS", CDec(s("SUM_PD_G6")) + CDec(s("SUM_PD_G7"))) : put("SPR_CONFIRM_MINUS", CDec(s("SUM_PD_G5")) + CDec(s("SUM_PD_G8")))
-            ElseIf Enumerable.Range(0, i).Any(Function(j) client(j) = client(at)) Then
-                rs.Rows.RemoveAt(i)
-            Else
-                Dim signs = Enumerable.Range(0, sums.Count).Where(Function(j) client(j) = client(at)).Select(Function(j) Math.Sign(CDec(sums(j)("SUM_SALDO"))))
-                put("COUNT_PS", signs.Count()) : put("COUNT_PS_EQ_NULL", signs.Count(Function(x) x = 0)) : put("COUNT_PS_GT_NULL", signs.Count(Function(x) x > 0)) : put("COUNT_PS_LT_NULL", signs.Count(Function(x) x < 0))
-            End If
+            Dim put = Sub(c As String, v As Object)
+                          If rs.Columns.Contains(c) Then row(rs.Columns.IndexOf(c)) = v
+                      End Sub
+            put("SUM_ZACH", s("SUM_OPL_G3")) : put("SUM_SPIS", s("SUM_OPL_G4")) : put("SALDO", s("SUM_SALDO"))
+            put("SPR_CONFIRM_PLUS", CDec(s("SUM_PD_G6")) + CDec(s("SUM_PD_G7"))) : put("SPR_CONFIRM_MINUS", CDec(s("SUM_PD_G5")) + CDec(s("SUM_PD_G8")))
+            Dim signs = Enumerable.Range(0, sums.Count).Where(Function(j) client(j) = client(at)).Select(Function(j) Math.Sign(CDec(sums(j)("SUM_SALDO"))))
+            put("COUNT_PS_EQ_NULL", signs.Count(Function(x) x = 0)) : put("COUNT_PS_GT_NULL", signs.Count(Function(x) x > 0)) : put("COUNT_PS_LT_NULL", signs.Count(Function(x) x < 0))
         Next
     End Sub
 
@@ -2994,9 +2995,10 @@ Public Class SqlStore
                 Where(Function(v) Normal(Cell(v, "YEAR")) = year AndAlso Normal(Cell(v, "MONTH")) = month).Select(Function(v) Normal(Cell(v, "RESIDENT_ID"))).ToList()
             rules.Add(Function(r) Not found.Contains(Normal(Cell(r, "RESIDENT_ID"))))
         End If
-        ' The letters with the saldo of UK (12.14: PS_SELECT_UVED_SALDO, _LIST_PS) keep the UK whose saldo as of @D_CALC
-        ' (Settlement, 11.32's) is as @SALDO asks: 1 zero, 2 positive, 3 negative, 4 not zero (the window's «Ненулевое»); 0 any.
-        If name.StartsWith("PS_SELECT_UVED_SALDO") Then
+        ' The letters of UK with their saldo (12.14: PS_SELECT_UVED_SALDO, _LIST_PS; 12.15, 12.16: PS_SELECT_UVED_ENDPS,
+        ' _ALL_ENDPS, _LIST_PS, _LIST_PS_ID) keep the UK whose saldo as of @D_CALC (Settlement, 11.32's) is as @SALDO asks: 1 zero,
+        ' 2 positive, 3 negative, 4 not zero (the window's «Ненулевое»); 0 any.
+        If name.StartsWith("PS_SELECT_UVED_") Then
             Dim wanted = take("SALDO"), calc = If(passed.ContainsKey("D_CALC"), passed("D_CALC"), DBNull.Value)
             If wanted IsNot Nothing AndAlso wanted <> "0" Then rules.Add(Function(r) {"1:0", "2:1", "3:-1", "4:1", "4:-1"}.Contains(wanted & ":" & Math.Sign(CDec(Settlement(r, "PS_ID", calc, False)("SUM_SALDO")))))
         End If
@@ -3959,15 +3961,20 @@ Public Class SqlStore
     End Function
 
     ''' <summary>A summary notice's journal (UVED_*_LOG_SELECT answering a count X_COUNT of payments, DT, forms or UK) lists each
-    ''' notice once, its generator logging one row per item: the first, with their number.</summary>
+    ''' notice once, its generator logging one row per item.</summary>
     Private Shared Sub OnePerNotice(rs As ResultSet, rows As List(Of Dictionary(Of String, Object)))
-        Dim count = rs.Columns.FindIndex(Function(c) c.EndsWith("_COUNT"))
+        OnePer(rs, rs.Columns.FindIndex(Function(c) c.EndsWith("_COUNT")), rows.Select(AddressOf Notice).ToList())
+    End Sub
+
+    ''' <summary>The rows of a set with a count (its column count; none: -1) one per key (keys: the rows', in order): the first,
+    ''' with their number.</summary>
+    Private Shared Sub OnePer(rs As ResultSet, count As Integer, keys As List(Of String))
         If count < 0 Then Return
-        Dim notices = rows.Select(AddressOf Notice).ToList(), seen As New HashSet(Of String)
+        Dim seen As New HashSet(Of String)
         For i = 0 To rs.Rows.Count - 1
-            rs.Rows(i)(count) = notices.Where(Function(n) n = notices(i)).Count()
+            rs.Rows(i)(count) = keys.Where(Function(n) n = keys(i)).Count()
         Next
-        Dim kept = rs.Rows.Where(Function(r, i) seen.Add(notices(i))).ToList()
+        Dim kept = rs.Rows.Where(Function(r, i) seen.Add(keys(i))).ToList()
         rs.Rows.Clear() : rs.Rows.AddRange(kept)
     End Sub
 

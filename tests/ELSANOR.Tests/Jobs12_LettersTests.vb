@@ -100,12 +100,14 @@ Public Class Jobs12_LettersTests
     ' B and P of their type flags are in the database) and make the chosen client's notice of its payment in roubles without
     ' a UK of code '00000' (the default filters; one letter, one row, not those in USD, on a UK, of another code): the 15th of the
     ' next month (the summary's D_CHECK) 15.01.2027 and its date + 15 working days (ADD_WORK_DAYS) 25.12.2026. None of 6 000 000
-    ' roubles or more; none with «Юридическое лицо» unticked in «Настройка» (FrmUVED_TunerRekvResident's setting).
+    ' roubles or more; none with «Юридическое лицо» unticked in «Настройка» (FrmUVED_TunerRekvResident's setting). Of any code,
+    ' the summary lists the client once: one notice of its two payments in roubles without a UK.
     <Fact>
     Public Sub RoublesNotices_MakeTheChosenClientsNotice()
         ClientsWithPayments("ООО «Рубль»", "643")
         Assert.Contains("|Дата платежа: 04.12.2026|Номер референса: REF-13|", Letter(Of FrmUVED_RUB)("ООО «Рубль» 2"))
         Assert.Single(Text.RegularExpressions.Regex.Matches(Letter(Of FrmUVED_ALL_RUB)("ООО «Рубль» 2"), "\|04\.12\.2026\|\|15\.01\.2027\|25\.12\.2026\|77\|"))
+        Assert.Contains(MakeLetters(Of FrmUVED_ALL_RUB)("ООО «Рубль» 2", Sub(f) f.chkbBezKODOP.Checked = False).Texts, Function(x) x.Contains("Успешно сформировано уведомлений: 1 "))
         Assert.Empty(MakeLetters(Of FrmUVED_RUB)("ООО «Рубль» 2", Sub(f) f.chkMore6M.Checked = True).Letters)
         SetPrivateIni(gAppName, "FRMUVED_RUB_UVED_TYPE_U", "0", gBCCASSETFileName)
         Try
@@ -131,7 +133,8 @@ Public Class Jobs12_LettersTests
     ' 12.14, 12.16 Письма с сальдо по УК, с информацией об истекших УК: the Word table's line of tags (found by the row's
     ' text) is filled with the client's UK, 12.14's with its credits, debits, PD plus and minus and saldo as of today
     ' (600 - 250 + 100 - 50), and «Сальдо: Нулевое» leaves it out; 12.15 Письма с информацией об истекшем УК fills its
-    ' tags with it; 12.21, 12.22 Уведомления о скором наступлении / о наступивших ожидаемых сроках give it in their table.
+    ' tags with it, and 12.15, 12.16 give 12.14's saldo; 12.21, 12.22 Уведомления о скором наступлении / о наступивших ожидаемых
+    ' сроках give it in their table. The summary letters list the client once, one letter naming both its UK.
     <Fact>
     Public Sub UkLetters_FillTheirTableWithTheClientsUk()
         Dim uk = ClientsWithUks("ООО «Баланс»", #10/31/2026#)(1), client = CInt(Rows(db.ConnectionString(), "UK_SELECT", "@PS_ID", uk).Rows(0)("RESIDENT_ID"))
@@ -148,8 +151,17 @@ Public Class Jobs12_LettersTests
         Assert.Contains("|26030014/1481/0000/1/1|К-14|02.03.2026|840|", saldo)
         Assert.Contains("|31.10.2026|600,00|250,00|100,00|50,00|400,00|", saldo)
         Assert.Empty(MakeLetters(Of FrmUVED_SALDO)("ООО «Баланс» 2", Sub(f) f.rbtnNull.Checked = True).Letters)
-        Assert.Contains("|26030014/1481/0000/1/1|10.03.2026|К-14|02.03.2026|840|", Letter(Of FrmUVED_ALL_ENDPS)("ООО «Баланс» 2"))
         Assert.Contains("|Номер УК: 26030014/1481/0000/1/1|Дата УК: 10.03.2026|Номер контракта: К-14|", Letter(Of FrmUVED_ENDPS)("ООО «Баланс» 2"))
+        ' The client's second expired UK, of a zero saldo: 12.15 «Сальдо: Положительное» leaves it out, 12.16 names both in one
+        ' letter, logged under each UK, and «Положительное» the first alone.
+        Dim second = UkOf(client, "ООО «Баланс» 2", 99, #10/31/2026#)
+        Assert.Contains("|Сальдо: 400|", Letter(Of FrmUVED_ENDPS)("ООО «Баланс» 2", Sub(f) f.rbtnPlus.Checked = True))
+        Dim summary = Letter(Of FrmUVED_ALL_ENDPS)("ООО «Баланс» 2", Sub(f) f.chkboxToLog.Checked = True)
+        Assert.Contains("|Количество УК, включённых в письмо: 2|", summary)
+        Assert.Contains("|26030014/1481/0000/1/1|10.03.2026|К-14|02.03.2026|840|", summary)
+        Assert.Contains("|31.10.2026|400,00|Partner GmbH|276|26030099/1481/0000/1/1|10.03.2026|К-99|", summary)
+        Assert.Equal({uk, second}, Rows(db.ConnectionString(), "UVED_ALL_ENDPS_LOG_SELECT", "@RESIDENT_ID", client).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r("PS_ID"))))
+        Assert.DoesNotContain("К-99", Letter(Of FrmUVED_ALL_ENDPS)("ООО «Баланс» 2", Sub(f) f.rbtnPlus.Checked = True))
         Assert.Contains("|Предполагаемая сумма нарушения|26030014/1481/0000/1/1|", Letter(Of FrmUVED_ALL_173_19_1)("ООО «Баланс» 2"))
         Assert.Contains("|Сумма нарушения|26030014/1481/0000/1/1|", Letter(Of FrmUVED_ALL_173_19_1_SROK)("ООО «Баланс» 2"))
     End Sub
