@@ -5,10 +5,10 @@ Partial Public Class FrmUVED_VAL
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Not wired through Handles, so it runs only if attached elsewhere. Convert.ToInt16 turns a
-    ''' Nothing string into 0 but throws on text that is not a whole number in the Int16 range.
+    ''' Convert.ToInt16 turns a Nothing string into 0 but throws on text that is not a whole
+    ''' number in the Int16 range.
     ''' </summary>
-    Private Sub btnTunerRekvResident_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnTunerRekvResident_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTunerRekvResident.Click
 
         With New FrmUVED_TunerRekvResident
 

@@ -262,6 +262,8 @@ Public Class SqlStore
             If name = "STAT_INSERT" Then UkOfNumber(passed)
             ' The kinds of contracts are read by type (VK.Vid_KontrRead): 0 all, 1 contracts, 2 credit agreements (3, 4: NarrowedBy).
             If name = "VID_KONTR_SELECT" AndAlso passed.ContainsKey("TYPE") AndAlso Normal(passed("TYPE")) = "0" Then passed.Remove("TYPE")
+            ' A letter window's list answers each row's latest notice (DATE_MAKE) in the window's journal (LastNotice).
+            Dim journaled = If(verb = "SELECT" AndAlso name.Contains("_SELECT_UVED_"), LastNotice(name, passed), Nothing)
             Dim narrow = NarrowedBy(name, info, passed)
             narrow = Unauthorised(narrow, passed)
             narrow = Filtered(name, narrow, passed)
@@ -487,6 +489,12 @@ Public Class SqlStore
             If name = "LOG_IN_OUT_SELECT" AndAlso res.Sets.Count > 0 Then CodeNames(res.Sets(0))
             If name = "XML_VBK_ZAPROS_DFMVK_SELECT" AndAlso selected IsNot Nothing Then VbkRequestArchiveStatus(res.Sets(0), selected, passed)
             If name.StartsWith("PS_SELECT_UVED_SALDO") AndAlso selected IsNot Nothing Then UkSaldoLetters(name, res.Sets(0), selected, passed)
+            If journaled IsNot Nothing AndAlso res.Sets(0).Columns.Contains("DATE_MAKE") Then
+                Dim letters = res.Sets(0)
+                For Each row In letters.Rows
+                    row(letters.Columns.IndexOf("DATE_MAKE")) = journaled(Function(c) If(letters.Columns.Contains(c), row(letters.Columns.IndexOf(c)), DBNull.Value))
+                Next
+            End If
             If (name = "SPR_CONFIRM_SELECT_SPD" OrElse name = "SPR_VAL_OPR_SELECT_SVO" OrElse name = "SPR_CONFIRM_SELECT_HEADER_SPR") AndAlso res.Sets.Count > 0 Then OnePerCertificate(res.Sets(0), name.StartsWith("SPR_CONFIRM"))
             ' An electronic copy's NAME_PATH_URL, as its lists show it: the path or URL, else the name of the file kept here.
             If tableName = "GRAFIC_FILES" AndAlso res.Sets.Count > 0 Then
@@ -2300,6 +2308,28 @@ Public Class SqlStore
             Function(x) Normal(Value(x, key)) = Normal(Cell(r, key)) AndAlso (TypeOf calc Is DBNull OrElse TypeOf Cell(x, dated) Is DBNull OrElse TdsType.ToDate(Cell(x, dated)).Date <= TdsType.ToDate(calc).Date)).ToList()
     End Function
 
+    ''' <summary>The records a letter's journal (UVED_*_LOG) names beside the client (RESIDENT_ID), as the windows log them: a
+    ''' payment (OPL_ID), a UK (PS_ID), a period of violations (YEAR, MONTH, DECADE).</summary>
+    Private Shared ReadOnly NoticeKeys As String() = {"OPL_ID", "PS_ID", "YEAR", "MONTH", "DECADE"}
+
+    ''' <summary>A letter window's list (X_SELECT_UVED_Y, its client's records Y_FOR_RESIDENT and Y_LIST*) and the window's journal
+    ''' UVED_Y_LOG: the latest DATE_MAKE the journal keeps of a row (its columns as the function given reads them; NULL: none).
+    ''' A journal's row is the list's row's by the client and the records of NoticeKeys that the window's list Y answers or is
+    ''' asked of (12.18's month @YEAR, @MONTH); a summary list, answering none, by the client alone.</summary>
+    Private Function LastNotice(name As String, passed As Dictionary(Of String, Object)) As Func(Of Func(Of String, Object), Object)
+        Dim m = Text.RegularExpressions.Regex.Match(name, "^(.*_SELECT_(UVED_.+?))(_FOR_RESIDENT|_LIST.*)?$")
+        Dim list As ProcInfo = Nothing, journal As Table = Nothing
+        Dim answered = If(procs.TryGetValue(m.Groups(1).Value, list) AndAlso list.Sets.Count > 0, list.Sets(0), New List(Of String))
+        Dim asked = NoticeKeys.Where(Function(c) TdsType.ToText(Cell(passed, c)).Trim() <> "").ToDictionary(Function(c) c, Function(c) passed(c))
+        Dim by = {"RESIDENT_ID"}.Concat(NoticeKeys.Where(Function(c) answered.Contains(c) OrElse asked.ContainsKey(c))).ToList()
+        Dim latest = If(tables.TryGetValue(m.Groups(2).Value & "_LOG", journal), journal.Rows, New List(Of Dictionary(Of String, Object))).Where(Function(j) TypeOf Cell(j, "DATE_MAKE") Is Date).
+            GroupBy(Function(j) String.Join("|", by.Select(Function(c) Normal(Cell(j, c))))).ToDictionary(Function(g) g.Key, Function(g) g.Max(Function(j) CDate(Cell(j, "DATE_MAKE"))))
+        Return Function(row)
+                   Dim key = String.Join("|", by.Select(Function(c) Normal(If(TypeOf row(c) Is DBNull AndAlso asked.ContainsKey(c), asked(c), row(c)))))
+                   Return If(latest.ContainsKey(key), CObj(latest(key)), DBNull.Value)
+               End Function
+    End Function
+
     ''' <summary>The letters with the saldo of UK (12.14), of the UK @SALDO keeps (Filtered): PS_SELECT_UVED_SALDO_LIST_PS answers
     ''' each UK's Settlement sums as of @D_CALC, SUM_ZACH the credits (G3), SUM_SPIS the debits (G4), SPR_CONFIRM_PLUS the PD that
     ''' raise the saldo (G6 + G7), _MINUS those that lower it (G5 + G8), and SALDO; PS_SELECT_UVED_SALDO a row a client, COUNT_PS
@@ -2897,18 +2927,19 @@ Public Class SqlStore
         ' The notices of payments (OPLATA_SELECT_UVED_*, 12.10-12.13): the roubles' (_RUB) of payments in roubles (VALP 643), the
         ' currency ones (_VAL) of the others; «Только платежи без идентификации на УК» (@FLAG_NO_PS 1) those without a UK, «… с
         ' кодом вида валютной операции '00000'» (@FLAG_NO_KODOP 1) those of that code, «… на сумму равную или превышающую 6 000 000
-        ' рублей» (@FLAG_MORE_6M 1) those so; @STATUS_UVED 1 those not in the window's journal (UVED_*_LOG, by OPL_ID), 2 those in it.
+        ' рублей» (@FLAG_MORE_6M 1) those so.
         If name.StartsWith("OPLATA_SELECT_UVED_") Then
             rules.Add(Function(r) (Normal(Cell(r, "VALP")) = "643") = name.Contains("_RUB"))
             If take("FLAG_NO_PS") = "1" Then rules.Add(Function(r) Not has(r, "PS_ID"))
             If take("FLAG_NO_KODOP") = "1" Then rules.Add(Function(r) TdsType.ToText(Cell(r, "KODOP")).Trim() = "00000")
             If take("FLAG_MORE_6M") = "1" Then rules.Add(Function(r) Amount(Cell(r, "SUMP")) >= 6000000D)
-            Dim status = take("STATUS_UVED"), journal As Table = Nothing
-            If status = "1" OrElse status = "2" Then
-                Dim logged = New HashSet(Of String)(If(tables.TryGetValue(name.Replace("OPLATA_SELECT_", "").Replace("_FOR_RESIDENT", "") & "_LOG", journal), journal.Rows,
-                                                       New List(Of Dictionary(Of String, Object))).Select(Function(x) Normal(Cell(x, "OPL_ID"))))
-                rules.Add(Function(r) logged.Contains(Normal(Cell(r, "OPL_ID"))) = (status = "2"))
-            End If
+        End If
+        ' Every letter window's list (*_SELECT_UVED_*) by «Статус уведомления» (@STATUS_UVED): 1 the rows not in the window's
+        ' journal («не формировались»), 2 those in it («уже формировались»), as LastNotice finds them.
+        Dim status = If(name.Contains("_SELECT_UVED_"), take("STATUS_UVED"), Nothing)
+        If status = "1" OrElse status = "2" Then
+            Dim notices = LastNotice(name, passed)
+            rules.Add(Function(r) (TypeOf notices(Function(c) Cell(r, c)) Is DBNull) = (status = "1"))
         End If
         ' The letter windows' «Настройка» (FrmUVED_TunerRekvResident) sends @PR_REZ / @PR_NOTREZ and @TYPE_B, _F, _I, _P, _U: 0
         ' leaves out the clients (the row's RESIDENT_ID) that are residents (PR_REZ R) / non-residents (N) / of that TYPE.
@@ -3120,8 +3151,8 @@ Public Class SqlStore
         "ID_SERIA", "ID_NUMBER", "ID_DATE", "ID_DOC"}
 
     ''' <summary>A column a row does not keep that the selecting procedures join: names by code (types of clients, of
-    ''' counterparties and of accounts, countries, currencies, the client's residence), the row's short name for lists, the
-    ''' counterparty's name (a contract's too: IN_PART_NAMEP) and country, a UK's contract columns, the UK's and the client's columns of their records (the UK's of a row kept by its document: its document's), a violation's UK (SPR_PS_ID) and match to an e-copy (GF_FILES_ID_INFO), a group's number of clients (RESIDENTS_COUNT), the last version of a contract (LAST_DOG_NPP) and
+    ''' counterparties and of accounts, countries, currencies and a payment's currency's letter code, the client's residence),
+    ''' the row's short name for lists, the counterparty's name (a contract's too: IN_PART_NAMEP) and country, a UK's contract columns, the UK's and the client's columns of their records (the UK's of a row kept by its document: its document's), a violation's UK (SPR_PS_ID) and match to an e-copy (GF_FILES_ID_INFO), a group's number of clients (RESIDENTS_COUNT), the last version of a contract (LAST_DOG_NPP) and
     ''' whether its kind is a contract's (IS_CONTRACT: 1, a credit agreement's 0; a UK's from its contract, else from the
     ''' kind digit of its number, as the row answers it: a row kept by its document its document's UK's); a TABLE.COLUMN that of its row of TABLE (RecordColumn); any other is NULL (RC 0, messages empty).</summary>
     Private Function Joined(column As String, r As Dictionary(Of String, Object)) As Object
@@ -3168,6 +3199,9 @@ Public Class SqlStore
                 Return Lookup("VALW", "KOD", If(TypeOf code Is DBNull, Cell(r, "KODV"), code), "NAMEV")
             Case "KODV_NAME"
                 Return Lookup("VALW", "KOD", Cell(r, "KODV"), "NAMEV")
+            Case "KOD_LAT"
+                ' A payment's currency's letter code (the currency notices', 12.12 / 12.13).
+                Return Lookup("VALW", "KOD", Cell(r, "VALP"), "KOD_LAT")
             Case "NAMEP", "KODS", "IN_PART_NAMEP"
                 Return Lookup("IN_PART", "PARTNER_ID", Value(r, "PARTNER_ID"), column.ToUpperInvariant().Replace("IN_PART_", ""))
             Case "F2_R3_G10___F2_R3_1_G9"

@@ -47,15 +47,17 @@ Public Class Jobs12_LettersTests
     End Function
 
     ''' <summary>Opens the letter window T as its menu handler does past the licence check, chooses the client, to file only
-    ''' (not logged), «Выбрать» (after setUp), chooses every row and «Сформировать» into a new letters folder (Word),
-    ''' answering its questions «Да». Answers the messages shown and the text of each letter written, its paragraphs (and
-    ''' table cells) joined by «|».</summary>
-    Private Function MakeLetters(Of T As {Form, New})(client As String, Optional setUp As Action(Of T) = Nothing) As (Texts As List(Of String), Letters As String())
+    ''' (not logged), «Выбрать» (after setUp; dialogs its dialogs' answers), chooses every row and «Сформировать» into a new
+    ''' letters folder (Word), answering its questions «Да». Answers the messages shown, the text of each letter written, its
+    ''' paragraphs (and table cells) joined by «|», and each row listed: its «Дата последнего уведомления» and colour.</summary>
+    Private Function MakeLetters(Of T As {Form, New})(client As String, Optional setUp As Action(Of T) = Nothing, Optional dialogs As Action(Of ModalAnswers) = Nothing) As (Texts As List(Of String), Letters As String(), Listed As List(Of (Made As Object, Colour As Color)))
         Dim folder = Path.Combine(Path.GetTempPath(), "letters_" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(Path.Combine(folder, "temp"))
         Dim keptTemp = gPathTemp
         gPathTemp = Path.Combine(folder, "temp")
+        Dim listed As New List(Of (Made As Object, Colour As Color))
         Using answers = New ModalAnswers With {.Yes = True}
+            If dialogs IsNot Nothing Then dialogs(answers)
             answers.Answer(Of T)(
                 Sub(f)
                     Dim find = Function(name As String) f.Controls.Find(name, True).Single()
@@ -65,7 +67,9 @@ Public Class Jobs12_LettersTests
                     DirectCast(find("chkboxToLog"), CheckBox).Checked = False
                     If setUp IsNot Nothing Then setUp(f)
                     DirectCast(find("btnSelect"), Button).PerformClick()
-                    DirectCast(find("GridDoc"), BCCAS.Data.GridView).ChooseAllRows(True)
+                    Dim grid = DirectCast(find("GridDoc"), BCCAS.Data.GridView)
+                    listed.AddRange(Enumerable.Range(0, grid.Rows.Count).Select(Function(i) (grid("DATE_MAKE", i).Value, grid.GetRowColor(i))))
+                    grid.ChooseAllRows(True)
                     find("TxtFilePath").Text = folder
                     find("TxtTemplatePath").Text = BCCAS.Configuration.StartupPath
                     find("txtTELEFON").Text = "+7 495 000-00-00"
@@ -84,7 +88,7 @@ Public Class Jobs12_LettersTests
                     End Using
                 End Function).ToArray()
             Directory.Delete(folder, True)
-            Return (answers.Texts, letters)
+            Return (answers.Texts, letters, listed)
         End Using
     End Function
 
@@ -116,22 +120,38 @@ Public Class Jobs12_LettersTests
     End Sub
 
     ' 12.12, 12.13 Уведомления о поступлении иностранной валюты, single and summary: the payment's date + 15 working days
-    ' (VIOLATIONS_CALC_DATE_CHECK_117_1_3, D_CHECK) 25.12.2026; the single notice fills its last tag, the phone. Of the USD
-    ' payment alone (not in roubles, on a UK, of another code); logged, it is no longer listed under «не формировались».
+    ' (VIOLATIONS_CALC_DATE_CHECK_117_1_3, D_CHECK) 25.12.2026; the single notice fills its last tag, the phone, and both the
+    ' currency's letter code USD (the summary's «Сумма платежа с буквенным кодом валюты» too). Of the USD payment alone (not in
+    ' roubles, on a UK, of another code); logged, it is no longer listed under «не формировались», and «уже формировались»
+    ' lists it with the notice's date, in the legend's green. None with «Юридическое лицо» unticked in the tuner the gear
+    ' «Настройка реквизитов Клиента Банка» opens.
     <Fact>
     Public Sub CurrencyNotices_GiveTheControlDateAndPhone()
         ClientsWithPayments("ООО «Валюта»", "840")
+        Try
+            Assert.Empty(MakeLetters(Of FrmUVED_VAL)("ООО «Валюта»", Sub(f) f.btnTunerRekvResident.PerformClick(),
+                Sub(a) a.Answer(Of FrmUVED_TunerRekvResident)(Sub(t)
+                                                                  t.ChkListTYPE.SetItemChecked(t.ChkListTYPE.Items.IndexOf("Юридическое лицо"), False)
+                                                                  t.btnSave.PerformClick()
+                                                              End Sub)).Letters)
+        Finally
+            SetPrivateIni(gAppName, "FRMUVED_VAL_UVED_TYPE_U", "1", gBCCASSETFileName)
+        End Try
         Dim notice = Letter(Of FrmUVED_VAL)("ООО «Валюта» 2", Sub(f) f.chkboxToLog.Checked = True)
         Assert.Contains("|Дата платежа + 15 рабочих дней: 25.12.2026|", notice)
+        Assert.Contains("|Буквенный код валюты: USD|", notice)
         Assert.EndsWith("|Контактный телефон: +7 495 000-00-00", notice)
         Assert.Empty(MakeLetters(Of FrmUVED_VAL)("ООО «Валюта» 2").Letters)
-        Assert.Single(Text.RegularExpressions.Regex.Matches(Letter(Of FrmUVED_ALL_VAL)("ООО «Валюта» 2"), "\|04\.12\.2026\|25\.12\.2026\|\|77\|"))
+        Dim logged = Assert.Single(MakeLetters(Of FrmUVED_VAL)("ООО «Валюта» 2", Sub(f) f.CmbStatusUved.SelectedIndex = 2).Listed)
+        Assert.Equal((Today, Color.Green), (CDate(logged.Made).Date, logged.Colour))
+        Assert.Single(Text.RegularExpressions.Regex.Matches(Letter(Of FrmUVED_ALL_VAL)("ООО «Валюта» 2"), "\|840\|USD\|[^|]+\|[^|]+ USD\|04\.12\.2026\|25\.12\.2026\|\|77\|"))
     End Sub
 
     ' 12.14, 12.16 Письма с сальдо по УК, с информацией об истекших УК: the Word table's line of tags (found by the row's
     ' text) is filled with the client's UK, 12.14's with its credits, debits, PD plus and minus and saldo as of today
     ' (600 - 250 + 100 - 50), and «Сальдо: Нулевое» leaves it out; 12.15 Письма с информацией об истекшем УК fills its
-    ' tags with it; 12.21, 12.22 Уведомления о скором наступлении / о наступивших ожидаемых сроках give it in their table.
+    ' tags with it (logged, no longer listed under «не формировались»); 12.21, 12.22 Уведомления о скором наступлении / о
+    ' наступивших ожидаемых сроках give it in their table.
     <Fact>
     Public Sub UkLetters_FillTheirTableWithTheClientsUk()
         Dim uk = ClientsWithUks("ООО «Баланс»", #10/31/2026#)(1), client = CInt(Rows(db.ConnectionString(), "UK_SELECT", "@PS_ID", uk).Rows(0)("RESIDENT_ID"))
@@ -149,7 +169,8 @@ Public Class Jobs12_LettersTests
         Assert.Contains("|31.10.2026|600,00|250,00|100,00|50,00|400,00|", saldo)
         Assert.Empty(MakeLetters(Of FrmUVED_SALDO)("ООО «Баланс» 2", Sub(f) f.rbtnNull.Checked = True).Letters)
         Assert.Contains("|26030014/1481/0000/1/1|10.03.2026|К-14|02.03.2026|840|", Letter(Of FrmUVED_ALL_ENDPS)("ООО «Баланс» 2"))
-        Assert.Contains("|Номер УК: 26030014/1481/0000/1/1|Дата УК: 10.03.2026|Номер контракта: К-14|", Letter(Of FrmUVED_ENDPS)("ООО «Баланс» 2"))
+        Assert.Contains("|Номер УК: 26030014/1481/0000/1/1|Дата УК: 10.03.2026|Номер контракта: К-14|", Letter(Of FrmUVED_ENDPS)("ООО «Баланс» 2", Sub(f) f.chkboxToLog.Checked = True))
+        Assert.Empty(MakeLetters(Of FrmUVED_ENDPS)("ООО «Баланс» 2").Letters)
         Assert.Contains("|Предполагаемая сумма нарушения|26030014/1481/0000/1/1|", Letter(Of FrmUVED_ALL_173_19_1)("ООО «Баланс» 2"))
         Assert.Contains("|Сумма нарушения|26030014/1481/0000/1/1|", Letter(Of FrmUVED_ALL_173_19_1_SROK)("ООО «Баланс» 2"))
     End Sub
@@ -175,7 +196,8 @@ Public Class Jobs12_LettersTests
         Assert.Contains("|SF/15|26030015/1481/0000/1/1|840|500|", Letter(Of FrmUVED_ALL_STAT)("ООО «Таможня» 2"))
     End Sub
 
-    ' 12.17 Уведомления о выявленных нарушениях: the chosen client's violation of the period chosen fills the table; 12.18
+    ' 12.17 Уведомления о выявленных нарушениях: the chosen client's violation of the period chosen fills the table (logged, it
+    ' is listed under «уже формировались» with the notice's date, in the legend's green, not under «не формировались»); 12.18
     ' Уведомления об отсутствии нарушений lists the clients (its flag «residents included» @PR_REZ filters none) without a
     ' violation of the month chosen and makes the chosen one's notice; a client with one is not listed.
     <Fact>
@@ -191,7 +213,16 @@ Public Class Jobs12_LettersTests
                          f.cmbMonth.SelectedIndex = 11
                          f.cmbDecade.SelectedIndex = 0
                      End Sub
-        Assert.Contains("|04.12.2026|840|250,00|", Letter("ООО «Нарушение» 2", period))
+        Assert.Contains("|04.12.2026|840|250,00|", Letter(Of FrmUVED_VIOLATIONS)("ООО «Нарушение» 2", Sub(f)
+                                                                                                       period(f)
+                                                                                                       f.chkboxToLog.Checked = True
+                                                                                                   End Sub))
+        Assert.Empty(MakeLetters("ООО «Нарушение» 2", period).Letters)
+        Dim logged = Assert.Single(MakeLetters(Of FrmUVED_VIOLATIONS)("ООО «Нарушение» 2", Sub(f)
+                                                                                            period(f)
+                                                                                            f.CmbStatusUved.SelectedIndex = 2
+                                                                                        End Sub).Listed)
+        Assert.Equal((Today, Color.Green), (CDate(logged.Made).Date, logged.Colour))
         SavedClient(db.ConnectionString(), "ООО «Без нарушений»")
         Dim month = Sub(f As FrmUVED_NO_VIOLATIONS)
                         f.cmbYear.Text = "2026"
