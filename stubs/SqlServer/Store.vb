@@ -3074,16 +3074,25 @@ Public Class SqlStore
                 passed.Remove(k.Substring(0, k.Length - 4))
             Next
         End If
+        ' The expired-UK letters (12.15, 12.16: PS_SELECT_UVED_ENDPS, _ALL_ENDPS and their _LIST_PS, _LIST_PS_ID) send «Дата
+        ' завершения исполнения обязательств» as @D_BEG..@D_END: the range of the UK's D_END, as @D_END_BEG..@D_END_END.
+        Dim expiredUk = name.StartsWith("PS_SELECT_UVED_") AndAlso name.Contains("ENDPS")
+        If expiredUk Then
+            For Each b In {"BEG", "END"}.Where(Function(x) passed.ContainsKey("D_" & x))
+                passed("D_END_" & b) = passed("D_" & b) : passed.Remove("D_" & b)
+            Next
+        End If
         ' The ranges X_BEG..X_END and X_S..X_PO and the lists X_LIST, also of the mass windows' lists: PS_SELECT_FOR_CLOSE's UK
         ' numbers @N_PS_S..@N_PS_PO (16.3), PD_SELECT_FOR_SET_*'s PD dates @D_DOC_BEG..@D_DOC_END (16.6), the 173-FZ warnings'
         ' @DAYS_BEFORE_S..@DAYS_BEFORE_PO, the FTS lists' (GTD_ and STAT_SELECT_FOR_REPORT, 11.30, 14.9; the DT / form letters',
         ' 12.19, 12.20) «Дата загрузки информации из ФТС» @D_LOAD_BEG..@D_LOAD_END and «Дата ДТ» @D_DT_BEG..@D_DT_END («Дата
         ' статистической формы» @D_SF_*), the receipts' lists' (GTD_ and STAT_KVIT_SELECT, 14.5, 14.8) «Дата создания файла ЭС»
         ' @D_ESDT_BEG..@D_ESDT_END (@D_ESSF_*) and «Дата последней загрузки ЭС» @D_LOAD_FROM_FTS_BEG..@D_LOAD_FROM_FTS_END, read as
-        ' the row answers them. A text bound is its value's start (a UK number's first eight digits).
+        ' the row answers them, and the expired-UK letters' UK end date (its contract's). A text bound is its value's start (a
+        ' UK number's first eight digits).
         Dim fromFts = name.EndsWith("_SELECT_FOR_REPORT") OrElse name.Contains("_ARJ_FTS_DETAILS_SELECT_UVED_ALL_") OrElse name = "GTD_KVIT_SELECT" OrElse name = "STAT_KVIT_SELECT"
         If joinedReport OrElse fromFts OrElse name.StartsWith("OPLATA_SELECT") OrElse (name.StartsWith("UVED_") AndAlso name.EndsWith("_LOG_SELECT")) OrElse name = "SPR_SELECT_BY_RESIDENT_ID" OrElse
-           name.StartsWith("PS_SELECT_FOR_") OrElse name.StartsWith("PD_SELECT_FOR_") Then
+           name.StartsWith("PS_SELECT_FOR_") OrElse name.StartsWith("PD_SELECT_FOR_") OrElse expiredUk Then
             For Each k In passed.Keys.Where(Function(x) x.EndsWith("_BEG") OrElse x.EndsWith("_END") OrElse x.EndsWith("_LIST") OrElse x.EndsWith("_S") OrElse x.EndsWith("_PO")).ToList()
                 Dim bound = passed(k), column = k.Substring(0, k.LastIndexOf("_"c))
                 passed.Remove(k)
@@ -3094,7 +3103,7 @@ Public Class SqlStore
                 Else
                     Dim upper = k.EndsWith("_END") OrElse k.EndsWith("_PO")
                     rules.Add(Function(r)
-                                  Dim v = If(joinedReport OrElse fromFts, Value(r, column), Cell(r, column))
+                                  Dim v = If(joinedReport OrElse fromFts OrElse expiredUk, Value(r, column), Cell(r, column))
                                   If TypeOf v Is DBNull Then Return False
                                   Dim c = If(TypeOf bound Is Date OrElse TypeOf v Is Date, TdsType.ToDate(v).Date.CompareTo(TdsType.ToDate(bound).Date),
                                              If(Decimal.TryParse(TdsType.ToText(v), NumberStyles.Float, CultureInfo.InvariantCulture, Nothing), Amount(v).CompareTo(Amount(bound)), String.CompareOrdinal(Left(Normal(v), Normal(bound).Length), Normal(bound))))

@@ -191,6 +191,12 @@ Public Class Jobs12_LettersTests
                               f.CmbStatusUved.SelectedIndex = 0
                           End Sub
         Assert.DoesNotContain("К-99", Letter(Of FrmUVED_ALL_ENDPS)("ООО «Баланс» 2", positiveAny))
+        ' A third UK, ending after «по» (today): 12.15 letters it not, 12.16 neither names nor counts it.
+        UkOf(client, "ООО «Баланс» 2", 98, Today.AddDays(10))
+        Assert.DoesNotContain("К-98", Letter(Of FrmUVED_ENDPS)("ООО «Баланс» 2"))
+        Dim anyStatus = Letter(Of FrmUVED_ALL_ENDPS)("ООО «Баланс» 2", Sub(f) f.CmbStatusUved.SelectedIndex = 0)
+        Assert.Contains("|Количество УК, включённых в письмо: 2|", anyStatus)
+        Assert.DoesNotContain("К-98", anyStatus)
         Assert.Contains("|Предполагаемая сумма нарушения|26030014/1481/0000/1/1|", Letter(Of FrmUVED_ALL_173_19_1)("ООО «Баланс» 2"))
         Assert.Contains("|Сумма нарушения|26030014/1481/0000/1/1|", Letter(Of FrmUVED_ALL_173_19_1_SROK)("ООО «Баланс» 2"))
     End Sub
