@@ -498,9 +498,11 @@ Public Class SqlStore
                     row(letters.Columns.IndexOf("DATE_MAKE")) = journaled(Function(c) If(letters.Columns.Contains(c), row(letters.Columns.IndexOf(c)), DBNull.Value))
                 Next
             End If
-            ' A summary list of letters (*_SELECT_UVED_* counting the client's payments, UK, DT or forms: X_COUNT, the UK's COUNT_PS)
-            ' lists each client once, its letter covering all the client's records (its window reads them with _FOR_RESIDENT / _LIST_PS).
-            If name.Contains("_SELECT_UVED_") AndAlso selected IsNot Nothing Then OnePer(res.Sets(0), res.Sets(0).Columns.FindIndex(Function(c) c.EndsWith("_COUNT") OrElse c = "COUNT_PS"), selected.Select(Function(r) Normal(Cell(r, "RESIDENT_ID"))).ToList())
+            ' A summary list of letters (*_SELECT_UVED_* counting the client's payments, UK, DT, forms or violations: X_COUNT, COUNT_X)
+            ' lists each client once per record of NoticeKeys its line answers (12.17's period), its letter covering all those records
+            ' (its window reads them with _FOR_RESIDENT / _LIST*).
+            If name.Contains("_SELECT_UVED_") AndAlso selected IsNot Nothing Then OnePer(res.Sets(0), res.Sets(0).Columns.FindIndex(Function(c) c.EndsWith("_COUNT") OrElse c.StartsWith("COUNT_")),
+                selected.Select(Function(r) String.Join("|", {"RESIDENT_ID"}.Concat(NoticeKeys.Where(Function(c) info.Sets.Count > 0 AndAlso info.Sets(0).Contains(c))).Select(Function(c) Normal(Cell(r, c))))).ToList())
             If (name = "SPR_CONFIRM_SELECT_SPD" OrElse name = "SPR_VAL_OPR_SELECT_SVO" OrElse name = "SPR_CONFIRM_SELECT_HEADER_SPR") AndAlso res.Sets.Count > 0 Then OnePerCertificate(res.Sets(0), name.StartsWith("SPR_CONFIRM"))
             ' An electronic copy's NAME_PATH_URL, as its lists show it: the path or URL, else the name of the file kept here.
             If tableName = "GRAFIC_FILES" AndAlso res.Sets.Count > 0 Then

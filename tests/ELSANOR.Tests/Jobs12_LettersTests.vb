@@ -242,18 +242,24 @@ Public Class Jobs12_LettersTests
         Assert.Empty(MakeLetters(Of FrmUVED_ALL_STAT)("ООО «Таможня» 2", in2025).Letters)
     End Sub
 
-    ' 12.17 Уведомления о выявленных нарушениях: the chosen client's violation of the period chosen fills the table (logged, it
-    ' is listed under «уже формировались» with the notice's date, in the legend's green, not under «не формировались»); 12.18
-    ' Уведомления об отсутствии нарушений lists the clients (its flag «residents included» @PR_REZ filters none) without a
-    ' violation of the month chosen and makes the chosen one's notice; a client with one is not listed.
+    ' 12.17 Уведомления о выявленных нарушениях: the chosen client's violations of the period chosen fill the table, one row
+    ' with their count, which its journal row keeps (logged, it is listed under «уже формировались» with the notice's date, in
+    ' the legend's green, not under «не формировались»); 12.18 Уведомления об отсутствии нарушений lists the clients (its flag
+    ' «residents included» @PR_REZ filters none) without a violation of the month chosen and makes the chosen one's notice; a
+    ' client with one is not listed.
     <Fact>
     Public Sub ViolationNotices_MakeTheChosenClientsNotice()
+        Dim second = 0
         For Each client In {"ООО «Нарушение»", "ООО «Нарушение» 2"}
+            second = SavedClient(db.ConnectionString(), client)
             ' The violation as its card (Frm4498U_ADD) saves it.
             Rows(db.ConnectionString(), "VIOLATIONS_INSERT", "@UID", BCCAS.Current.User.UID, "@YEAR", "2026", "@MONTH", "12", "@DECADE", 1,
-                 "@RESIDENT_ID", SavedClient(db.ConnectionString(), client), "@DATE_VIOLATION", #12/4/2026#, "@KOD_VAL", "840", "@SUM_VIOLATION", 250D,
+                 "@RESIDENT_ID", second, "@DATE_VIOLATION", #12/4/2026#, "@KOD_VAL", "840", "@SUM_VIOLATION", 250D,
                  "@VIOLATION_TYPE", 1, "@VIOLATION_ID", 0, "@VIOLATION_NPP", 0, "@N_KONTR", "К-" & client.Length, "@D_KONTR", #3/2/2026#, "@RC", 0)
         Next
+        ' The second client's other violation of that period: listed with the first on one row, «Количество нарушений» 2.
+        Rows(db.ConnectionString(), "VIOLATIONS_INSERT", "@UID", BCCAS.Current.User.UID, "@YEAR", "2026", "@MONTH", "12", "@DECADE", 1, "@RESIDENT_ID", second,
+             "@DATE_VIOLATION", #12/7/2026#, "@KOD_VAL", "840", "@SUM_VIOLATION", 100D, "@VIOLATION_TYPE", 1, "@VIOLATION_ID", 0, "@VIOLATION_NPP", 0, "@RC", 0)
         Dim period = Sub(f As FrmUVED_VIOLATIONS)
                          f.cmbYear.Text = "2026"
                          f.cmbMonth.SelectedIndex = 11
@@ -263,6 +269,7 @@ Public Class Jobs12_LettersTests
                                                                                                        period(f)
                                                                                                        f.chkboxToLog.Checked = True
                                                                                                    End Sub))
+        Assert.Equal({"2"}, Rows(db.ConnectionString(), "UVED_VIOLATIONS_LOG_SELECT", "@RESIDENT_ID", second).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("COUNT_VIOLATIONS"))))
         Assert.Empty(MakeLetters("ООО «Нарушение» 2", period).Letters)
         Dim logged = Assert.Single(MakeLetters(Of FrmUVED_VIOLATIONS)("ООО «Нарушение» 2", Sub(f)
                                                                                             period(f)
