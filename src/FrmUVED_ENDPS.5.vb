@@ -542,7 +542,7 @@ EndOfCode:
             structFileNameUVED_ENDPS.ITEM_CHEKED(4) = True
             structFileNameUVED_ENDPS.FreeText3 = "_"
 
-            structFileNameUVED_ENDPS.ITEM_NAME(5) = "Номер платежа"
+            structFileNameUVED_ENDPS.ITEM_NAME(5) = "Номер УК"
             structFileNameUVED_ENDPS.ITEM_CHEKED(5) = True
             structFileNameUVED_ENDPS.PADL_NPP_CHEKED = True
             structFileNameUVED_ENDPS.NPP_COUNT_SYMBOLS = 5

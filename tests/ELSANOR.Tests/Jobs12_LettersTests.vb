@@ -175,6 +175,7 @@ Public Class Jobs12_LettersTests
         ' The client's second expired UK, of a zero saldo: 12.15 «Сальдо: Положительное» leaves it out, 12.16 names both in one
         ' letter, logged under each UK, and «Положительное» (of any status, the client now logged) the first alone.
         Dim second = UkOf(client, "ООО «Баланс» 2", 99, #10/31/2026#)
+        Assert.Equal(2, MakeLetters(Of FrmUVED_ENDPS)("ООО «Баланс» 2").Letters.Length) ' file names never saved: one file a UK
         Dim positiveLogged = Sub(f As FrmUVED_ENDPS)
                                  f.rbtnPlus.Checked = True
                                  f.chkboxToLog.Checked = True
