@@ -248,6 +248,12 @@ Public Class SqlStore
             If fns Then passed = passed.ToDictionary(Function(kv) If(FnsReceipt.Contains(kv.Key.ToUpperInvariant()), kv.Key & "_FNS", kv.Key), Function(kv) kv.Value, StringComparer.OrdinalIgnoreCase)
             ' A change of the FNS receipt is stamped with its time and the @UID who made it (DKOR_FNS, UID_FNS; its name UID_FNS_NAME).
             If fns AndAlso passed.ContainsKey("UID") Then passed("DKOR_FNS") = Now : passed("UID_FNS") = passed("UID")
+            ' So is any other change with @UID of a row whose list shows its «Дата корректировки» and user (reads DKOR and UID_NAME:
+            ' the archive journals and their «Детализация»), with DKOR and UID.
+            Dim corrected = Not fns AndAlso verb = "UPDATE" AndAlso passed.ContainsKey("UID") AndAlso Not passed.ContainsKey("DKOR") AndAlso
+                            procs.Any(Function(p) p.Value.Sets.Count > 0 AndAlso TableOf(p.Key, p.Value).Equals(tableName, StringComparison.OrdinalIgnoreCase) AndAlso
+                                          {"DKOR", "UID_NAME"}.All(Function(c) p.Value.Sets(0).Contains(c, StringComparer.OrdinalIgnoreCase)))
+            If corrected Then passed("DKOR") = Now
             ' A header of the journals' «Детализация» (*_SELECT_BY_FILE_ID) gets its archive as @FILE: its FILE_ID.
             If name.EndsWith("_SELECT_BY_FILE_ID") AndAlso passed.ContainsKey("FILE") Then passed("FILE_ID") = passed("FILE")
             ' A control date asked of a payment's date (@D_CHECK NULL with @D_REFER: VIOLATIONS_CALC_DATE_CHECK_117_1_3) is a payment's (Computed).
@@ -441,11 +447,11 @@ Public Class SqlStore
                     For Each r In rows
                         Select Case verb
                             Case "UPDATE", "SET"
-                                ' @UID names who makes the change, not a value of the row; nor do the *_ORIGINAL keys, nor, in a change
+                                ' @UID names who makes the change, not a value of the row (a correction stamped above keeps it); nor do the *_ORIGINAL keys, nor, in a change
                                 ' by <key>_ORIGINAL, the columns the procedure answers (VIOLATIONS_UPDATE's VIOLATION_ID, VIOLATION_NPP).
                                 Dim answered = If(key IsNot Nothing AndAlso passed.ContainsKey(key & "_ORIGINAL") AndAlso info.Sets.Count > 0, info.Sets(0), New List(Of String))
                                 For Each kv In passed
-                                    If Not IsStatus(kv.Key) AndAlso Not kv.Key.Equals("UID", StringComparison.OrdinalIgnoreCase) AndAlso Not kv.Key.EndsWith("_ORIGINAL", StringComparison.OrdinalIgnoreCase) AndAlso
+                                    If Not IsStatus(kv.Key) AndAlso (corrected OrElse Not kv.Key.Equals("UID", StringComparison.OrdinalIgnoreCase)) AndAlso Not kv.Key.EndsWith("_ORIGINAL", StringComparison.OrdinalIgnoreCase) AndAlso
                                        Not answered.Contains(kv.Key, StringComparer.OrdinalIgnoreCase) Then r(kv.Key) = Typed(kv.Key, kv.Value) : AddColumn(t, kv.Key)
                                 Next
                                 If name = "UK_UPDATE" AndAlso passed.ContainsKey("D_OFORM_PEREVOD") Then CurrentRegistration(r, passed)

@@ -239,7 +239,8 @@ Public Class TdsType
         If v Is Nothing OrElse TypeOf v Is DBNull Then
             Dim n = columnName.ToUpperInvariant()
             If n = "RC" OrElse n.EndsWith("_ID") OrElse n = "ID" OrElse n.StartsWith("COUNT") OrElse n = "STATUS_CHECK" OrElse n = "STATUS_CHECK_FNS" Then Return New TdsType(INTN, 4)
-            If n.StartsWith("D_") OrElse n.StartsWith("DATE") Then Return New TdsType(DATETIMN, 8)
+            ' (DKOR: a row's date of correction, as Store.Typed keeps it.)
+            If n.StartsWith("D_") OrElse n.StartsWith("DATE") OrElse n = "DKOR" Then Return New TdsType(DATETIMN, 8)
             ' A stored file the program reads as bytes (a reply, an FNS receipt, a picture, an ES and its parts, a receipt) is varbinary, also when none is stored.
             If {"REPLY", "REPLY_FNS", "PIC", "ES_XML", "ES_XML_DOP", "ES_PDF", "KVIT", "KVIT_FTS"}.Contains(n) Then Return New TdsType(BIGVARBINARY, &HFFFF)
             Return New TdsType(NVARCHAR, 8000)
