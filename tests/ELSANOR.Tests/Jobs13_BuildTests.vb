@@ -350,7 +350,7 @@ Public Class Jobs13_BuildTests
         Dim main = MainWindow()
         Dim kept = {Common.gPathToES788P_KA_Secret, Common.gPathToES788P_ARJ, Common.gPathProtokol, gPathTemp, Common.gPathToES788P_KVIT}
         Dim shownRow As String = Nothing, stored As String = Nothing, writtenBack As Byte() = Nothing
-        Dim counts As String = Nothing, status As String = Nothing, noticeShown As String = Nothing, left As Object() = Nothing, cleared As Object() = Nothing
+        Dim counts As String = Nothing, status As String = Nothing, noticeShown As String = Nothing, left As Object() = Nothing, cleared As Object() = Nothing, stamped As String = Nothing
         Dim notice = Path.Combine(NewFolder(), "UVARH" & message)
         File.WriteAllText(notice, "<UV/>")
         Common.gPathToES788P_KA_Secret = signed
@@ -391,6 +391,7 @@ Public Class Jobs13_BuildTests
                         f.btnSave.PerformClick()
                         Dim row = DsRows(f).Single(Function(r) CStr(r("ARJ_FILENAME")) = arj)
                         counts = String.Join("/", {"COUNT_ES", "COUNT_ES_SEND", "COUNT_ES_ACSEPT", "COUNT_ES_ERROR"}.Select(Function(c) row(c).ToString()))
+                        stamped = String.Format("{0:dd.MM.yyyy}|{1}", row("DKOR"), row("UID_NAME"))
                         f.btnEdit.PerformClick()
                         noticeShown = f.LblImageInDB.Text
                         f.btnDelReplyInDB.PerformClick()
@@ -421,6 +422,8 @@ Public Class Jobs13_BuildTests
         ' The window writes back one byte fewer than it holds (the closing zero its own Save adds).
         Assert.Equal(receiptBytes.Take(receiptBytes.Length - 1), writtenBack)
         Assert.Equal("1/0/1/0", counts)
+        ' The correction is stamped: «Дата корректировки» today, by the user.
+        Assert.Equal(Format(Date.Today, "dd.MM.yyyy") & "|Пользователь", stamped)
         Assert.Equal("Получена квитанция о принятии", status)
         Assert.Equal(New Object() {1, ""}, left)
         Assert.Equal("В базе данных есть файл с уведомлением: " & Path.GetFileName(notice), noticeShown)

@@ -236,6 +236,8 @@ Public Class Jobs13_ListsTests
         Dim saved = Rows(db.ConnectionString(), "U4512_ECKR_DETAILS_SELECT_BY_FILE_ID", "@FILE_ID", fileID).Rows.Cast(Of DataRow).ToList()
         Assert.Equal({Path.GetFileName(receipt) & "|0|True", "|1|False"},
                      copies.Select(Function(n) saved.Single(Function(r) CInt(r("NPP_ID")) = n)).Select(Function(r) r("REPLY_FILENAME").ToString() & "|" & r("STATUS_CHECK").ToString() & "|" & (Not IsDBNull(r("REPLY"))).ToString()))
+        ' Each correction is stamped: «Дата корректировки» today, «Пользователь, выполнявший корректировку» the user.
+        Assert.All(saved.Where(Function(r) copies.Contains(CInt(r("NPP_ID")))), Sub(r) Assert.Equal(Format(Date.Today, "dd.MM.yyyy") & "|Пользователь", String.Format("{0:dd.MM.yyyy}|{1}", r("DKOR"), r("UID_NAME"))))
     End Sub
 
     ' 13.6 4512-У → ЭСКР → Формирование архивных файлов, then 13.7 Журнал регистрации архивных файлов: the signed

@@ -800,7 +800,8 @@ Public Class Jobs14_FtsTests
 
     ' 14.16 172-У: Формирование архивных файлов: the signed message of a UK with a 172-У request (made in its card) is
     ' listed with its signature, packed into the day's archive in the archive folder, and the archive is registered.
-    ' 14.17 Журнал регистрации архивных файлов then lists that archive: its status is set, then it is deleted.
+    ' 14.17 Журнал регистрации архивных файлов then lists that archive: its status is set, and its messages' in its «Детализация»,
+    ' each correction stamped with its day and user; then it is deleted.
     <Fact>
     Public Sub GasArchives_PackTheRequestedUksMessages()
         ReadBCCASSET()
@@ -845,7 +846,7 @@ Public Class Jobs14_FtsTests
         Assert.Equal(Path.GetFileName(archive), CStr(journal(journal.Count - 1)("ARJFILENAME")))
         Dim fileID = CInt(journal(journal.Count - 1)("FILE_ID"))
         Dim sent = Format(journal(journal.Count - 1)("DATE_F"), "dd.MM.yyyy")
-        Dim saved As DataRow = Nothing
+        Dim saved As DataRow = Nothing, stamped As String = Nothing
         main = MainWindow()
         Try
             Using answers = New ModalAnswers().Answer(Of Frm172U_ES_JOURNAL)(
@@ -860,8 +861,17 @@ Public Class Jobs14_FtsTests
                     f.btnSave.PerformClick()
                     saved = Rows(db.ConnectionString(), "U172_ES_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CInt(r("FILE_ID")) = fileID)
                     f.GridDoc.CurrentRowIndex = rowOf()
+                    f.btnEdit.PerformClick()
+                    f.GridDoc.CurrentRowIndex = rowOf()
                     f.btnDel.PerformClick()
-                End Sub)
+                End Sub).
+                Answer(Of Frm172U_ES_JOURNAL_DETAILS)(
+                    Sub(d)
+                        ' «Детализация»: every message set accepted.
+                        d.btnSaveStatusOK.PerformClick()
+                        Dim m = DirectCast(d.GridDoc.DataSource, DataView)(0)
+                        stamped = String.Format("{0:dd.MM.yyyy}|{1}", m("DKOR"), m("UID_NAME"))
+                    End Sub)
                 answers.Yes = True
                 Run(main, "mnu172U_ES_Journal_Click")
                 Assert.Contains(answers.Texts, Function(t) t.Contains("Изменения внесены в базу данных."))
@@ -870,6 +880,9 @@ Public Class Jobs14_FtsTests
             CloseMainWindow()
         End Try
         Assert.Equal({"1", "Принят ФТС", sent}, {saved("PR_KVITOK").ToString(), saved("PRIM").ToString(), Format(saved("DATE_O"), "dd.MM.yyyy")})
+        ' Both corrections are stamped: «Дата корректировки» today, by the user.
+        Dim today = Format(Date.Today, "dd.MM.yyyy") & "|Пользователь"
+        Assert.Equal({today, today}, {String.Format("{0:dd.MM.yyyy}|{1}", saved("DKOR"), saved("UID_NAME")), stamped})
         Assert.DoesNotContain(Rows(db.ConnectionString(), "U172_ES_SELECT").Rows.Cast(Of DataRow), Function(r) CInt(r("FILE_ID")) = fileID)
     End Sub
 
