@@ -644,10 +644,11 @@ Public Class Frm4512U_ESKR_JOURNAL
     End Sub
 
     Private Sub FillFieldsCurFile()
-        ' These are reset on every row change, so a file picked in tbReplyFile but not saved is
-        ' dropped when another row becomes current.
+        ' These are reset on every row change, so a file picked in tbReplyFile but not saved, or
+        ' the previous row's stored notice, is not saved against the row that becomes current.
         CurrentFILE_ID = 0
         tbReplyFile.Text = ""
+        strFULLNAME_FILE_FOR_DB = ""
 
         If GridDoc.CurrentRowIndex >= 0 And GridDocCount > 0 Then
             CurrentFILE_ID = CType(Me.GridDoc(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "FILE_ID")), Integer)

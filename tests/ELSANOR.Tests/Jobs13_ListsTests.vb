@@ -258,7 +258,7 @@ Public Class Jobs13_ListsTests
         Common.gPathToESK4512U_KA_Secret = messages
         Common.gPathToESK4512U_ARJ = archives
         Common.gPathProtokol = protocols
-        Dim shown As String = Nothing, texts As List(Of String) = Nothing
+        Dim shown As String = Nothing, texts As List(Of String) = Nothing, arjs As String() = Nothing, arjIDs As Integer() = Nothing
         ' 13.7 «Детализация»: the first UK's message is saved accepted with the FNS receipt picked; the other's, shown next, saved
         ' refused keeps no receipt (not the first's).
         Dim receipt = Path.Combine(NewFolder(), "EK26120002_receipt.xml"), fileID As Integer
@@ -271,12 +271,18 @@ Public Class Jobs13_ListsTests
                     f.tbTELEFON.Text = "100-00-00"
                     f.btnSelectAll.PerformClick()
                     f.btnMakeFile.PerformClick()
+                    ' A second archive of the day (_002), made in the same window.
+                    f.btnSelectAll.PerformClick()
+                    f.btnMakeFile.PerformClick()
                 End Sub)
                 answers.Yes = True
                 Run(main, "mnuESKR_Arj_Click")
                 texts = answers.Texts.ToList()
             End Using
-            Dim arj = Path.GetFileName(Directory.GetFiles(archives).Single())
+            arjs = Directory.GetFiles(archives).Select(Function(a) Path.GetFileName(a)).OrderBy(Function(a) a).ToArray()
+            Dim arj = arjs(0)
+            Dim notice = Path.Combine(NewFolder(), "UV" & Path.GetFileNameWithoutExtension(arj) & ".xml")
+            File.WriteAllText(notice, "<UV/>")
             Using answers = New ModalAnswers().
                 Answer(Of Frm4512U_ESKR_JOURNAL)(
                     Sub(f)
@@ -286,6 +292,17 @@ Public Class Jobs13_ListsTests
                         shown = Format(rows(i)("DATE_O"), "dd.MM.yyyy") & " " & f.tbDATE_O.Text
                         fileID = CInt(rows(i)("FILE_ID"))
                         f.btnEdit.PerformClick()
+                        ' «Сохранить»: _001 with its notice (the refill keeps it current, its notice loaded); then _002,
+                        ' its status and note changed, keeps none (not _001's).
+                        f.tbReplyFile.Text = notice
+                        f.cmbPR_KVITOK.SelectedIndex = 1
+                        f.btnSave.PerformClick()
+                        rows = Field(Of DataSet)(f, "DS").Tables(0).Rows.Cast(Of DataRow).ToList()
+                        arjIDs = arjs.Select(Function(a) CInt(rows.Single(Function(r) CStr(r("ARJFILENAME")) = a)("FILE_ID"))).ToArray()
+                        f.GridDoc.CurrentRowIndex = rows.FindIndex(Function(r) CStr(r("ARJFILENAME")) = arjs(1))
+                        f.cmbPR_KVITOK.SelectedIndex = 2
+                        f.tbPRIM.Text = "Повторно"
+                        f.btnSave.PerformClick()
                     End Sub).
                 Answer(Of Frm4512U_ESKR_JOURNAL_DETAILS)(
                     Sub(f)
@@ -312,6 +329,9 @@ Public Class Jobs13_ListsTests
         Dim saved = Rows(db.ConnectionString(), "U4512_ESKR_DETAILS_SELECT_BY_FILE_ID", "@FILE_ID", fileID).Rows.Cast(Of DataRow).ToList()
         Assert.Equal({Path.GetFileName(receipt) & "|0|True", "|1|False"},
                      {nPs, otherPs}.Select(Function(n) saved.Single(Function(r) CStr(r("N_PC")) = n)).Select(Function(r) r("REPLY_FILENAME").ToString() & "|" & r("STATUS_CHECK").ToString() & "|" & (Not IsDBNull(r("REPLY"))).ToString()))
+        Dim journal = Rows(db.ConnectionString(), "U4512_ESKR_SELECT").Rows.Cast(Of DataRow).ToList()
+        Assert.Equal({"UV" & Path.GetFileNameWithoutExtension(arjs(0)) & ".xml|1|True", "|2|False"},
+                     arjIDs.Select(Function(id) journal.Single(Function(r) CInt(r("FILE_ID")) = id)).Select(Function(r) r("REPLY_FILENAME").ToString() & "|" & r("PR_KVITOK").ToString() & "|" & (Not IsDBNull(r("REPLY"))).ToString()))
     End Sub
 
 End Class
