@@ -3661,11 +3661,12 @@ Public Class SqlStore
         Return If(named Is Nothing, Nothing, named.Substring(named.IndexOf("="c) + 1))
     End Function
 
-    ''' <summary>The exchange journals (4512-У, 788-П, 4498-У) and their details: a status column answered by its name
-    ''' (StatusNames); an archive journal (U4512_*_SELECT, P788_*_ARJ_SELECT) counts each archive's messages (its rows of the
-    ''' _DETAILS table by FILE_ID): all (COUNT_PS, COUNT_EC, COUNT_ES), sent (_SEND: STATUS_CHECK NULL), accepted (_ACSEPT: 0)
-    ''' and refused (_ERROR: 1), and tells whether one was refused (STATUS_CHECK_DESCR «Есть», else «Нет»); the 4498-У one
-    ''' (U4498_ARHOS_SELECT) keeps its messages by ARJ_ID, their status in KVIT_REZ_ES, and counts nothing here.</summary>
+    ''' <summary>The exchange journals (4512-У, 788-П, 172-У, 4498-У) and their details: a status column answered by its name
+    ''' (StatusNames); an archive journal (U4512_*_SELECT, P788_*_ARJ_SELECT, U172_ES_SELECT) counts each archive's messages
+    ''' (its rows of the _DETAILS table by FILE_ID): all (COUNT_PS, COUNT_EC, COUNT_ES), sent (_SEND: STATUS_CHECK NULL),
+    ''' accepted (_ACSEPT: 0) and refused (_ERROR: 1), and tells whether one was refused (STATUS_CHECK_DESCR «Есть», else
+    ''' «Нет»); the 4498-У one (U4498_ARHOS_SELECT) keeps its messages by ARJ_ID, their status in KVIT_REZ_ES, and counts
+    ''' nothing here.</summary>
     Private Sub ArchiveJournal(name As String, rs As ResultSet, passed As Dictionary(Of String, Object))
         Dim status = Function(v As Object) If(TypeOf v Is DBNull, "", Normal(v))
         For Each entry In StatusNames.Where(Function(x) x.Key.Split(" "c).Length = 1 OrElse name.Contains(x.Key.Split(" "c)(0)))
@@ -3678,7 +3679,7 @@ Public Class SqlStore
         Next
         Dim es = name = "U4498_ARHOS_SELECT", key = If(es, "ARJ_ID", "FILE_ID"), check = If(es, "KVIT_REZ_ES", "STATUS_CHECK")
         Dim details As Table = Nothing, file = rs.Columns.IndexOf(key)
-        If Not (name.StartsWith("U4512_") OrElse name.StartsWith("P788_") OrElse es) OrElse Not name.EndsWith("_SELECT") OrElse file < 0 Then Return
+        If Not (name.StartsWith("U4512_") OrElse name.StartsWith("P788_") OrElse name.StartsWith("U172_") OrElse es) OrElse Not name.EndsWith("_SELECT") OrElse file < 0 Then Return
         If Not tables.TryGetValue(name.Substring(0, name.Length - "_SELECT".Length) & "_DETAILS", details) Then details = New Table()
         Dim owned = Function(row As Object()) details.Rows.Where(Function(d) Normal(Cell(d, key)) = Normal(row(file))).ToList()
         For Each row In rs.Rows.Where(Function(x) Not es)
