@@ -798,10 +798,11 @@ Public Class Jobs14_FtsTests
         Assert.Equal("", Rows(db.ConnectionString(), "PR211_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("ES_ID").ToString() = CStr(esId))("ARJ_ID").ToString())
     End Sub
 
-    ' 14.16 172-У: Формирование архивных файлов: the signed message of a UK with a 172-У request (made in its card) is
-    ' listed with its signature, packed into the day's archive in the archive folder, and the archive is registered.
-    ' 14.17 Журнал регистрации архивных файлов then lists that archive: its status is set, and its messages' in its «Детализация»,
-    ' each correction stamped with its day and user; then it is deleted.
+    ' 14.16 172-У: Формирование архивных файлов: the signed messages of two UK with a 172-У request (made in its card) are
+    ' listed with their signatures, packed into the day's archive in the archive folder, and the archive is registered.
+    ' 14.17 Журнал регистрации архивных файлов then lists that archive with its messages counted: its status is set, and its
+    ' messages' in its «Детализация» (each with its UK's number), each correction stamped with its day and user; then it is
+    ' deleted.
     <Fact>
     Public Sub GasArchives_PackTheRequestedUksMessages()
         ReadBCCASSET()
@@ -809,13 +810,15 @@ Public Class Jobs14_FtsTests
         Dim tag = (Date.Now.Ticks Mod 9000 + 1000).ToString()
         Dim client = "ООО «Газ-А " & tag & "»"
         Dim resident = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", client, "@NAMER_FOR_LIST", client)
-        Dim ps = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", resident, "@N_PS", "2406" & tag & "/1000/0000/1/1")
-        ' The request as the UK card makes it (FrmUK_Contract.12.vb:20).
-        Insert(db.ConnectionString(), "U172_INFO_INSERT", "@NPP", "@RESIDENT_ID", resident, "@PS_ID", ps, "@INFO_DATE", Common.gBaseDate, "@INFO_RESULT", 1)
-        ' The message's name as the program gives it (14.15).
+        ' Two UK, each with the request as the UK card makes it (FrmUK_Contract.12.vb:20) and its signed message, named as
+        ' the program names it (14.15).
+        For Each uk In {"1", "2"}
+            Dim ps = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", resident, "@N_PS", "2406" & tag & "/1000/0000/1/" & uk)
+            Insert(db.ConnectionString(), "U172_INFO_INSERT", "@NPP", "@RESIDENT_ID", resident, "@PS_ID", ps, "@INFO_DATE", Common.gBaseDate, "@INFO_RESULT", 1)
+            File.WriteAllText(Path.Combine(kaDir, "VBK2406" & tag & "_1000_0000_1_" & uk & "_1000_0000.xml"), "<TRANSPORT/>")
+            File.WriteAllText(Path.Combine(kaDir, "VBK2406" & tag & "_1000_0000_1_" & uk & "_1000_0000.xml." & [GLOBAL].gExpUKEP), "signature")
+        Next
         Dim message = "VBK2406" & tag & "_1000_0000_1_1_1000_0000.xml"
-        File.WriteAllText(Path.Combine(kaDir, message), "<TRANSPORT/>")
-        File.WriteAllText(Path.Combine(kaDir, message & "." & [GLOBAL].gExpUKEP), "signature")
         Dim before = Rows(db.ConnectionString(), "U172_ES_SELECT").Rows.Count
         Dim main = MainWindow()
         Dim kept = {Common.gPathToES172U_ARJ, Common.gPathToES172U_KA_Secret, Common.gPathProtokol}
@@ -846,14 +849,17 @@ Public Class Jobs14_FtsTests
         Assert.Equal(Path.GetFileName(archive), CStr(journal(journal.Count - 1)("ARJFILENAME")))
         Dim fileID = CInt(journal(journal.Count - 1)("FILE_ID"))
         Dim sent = Format(journal(journal.Count - 1)("DATE_F"), "dd.MM.yyyy")
-        Dim saved As DataRow = Nothing, stamped As String = Nothing
+        Dim saved As DataRow = Nothing, stamped As String = Nothing, counted As New List(Of String), numbers As String = Nothing
         main = MainWindow()
         Try
             Using answers = New ModalAnswers().Answer(Of Frm172U_ES_JOURNAL)(
                 Sub(f)
                     Dim ts = DirectCast(GetType(Frm172U_ES_JOURNAL).GetField("ts", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), DataGridTableStyle)
-                    Dim column = ts.GridColumnStyles.Cast(Of DataGridColumnStyle).ToList().FindIndex(Function(c) c.MappingName = "FILE_ID")
-                    Dim rowOf = Function() Enumerable.Range(0, 1000).First(Function(i) CInt(f.GridDoc(i, column)) = fileID)
+                    Dim column = Function(n As String) ts.GridColumnStyles.Cast(Of DataGridColumnStyle).ToList().FindIndex(Function(c) c.MappingName = n)
+                    Dim rowOf = Function() Enumerable.Range(0, 1000).First(Function(i) CInt(f.GridDoc(i, column("FILE_ID"))) = fileID)
+                    ' «Всего ЭС в файле», those sent, accepted, refused, and whether one was refused.
+                    Dim counts = Function() String.Join("|", {"COUNT_PS", "COUNT_ES_SEND", "COUNT_ES_ACSEPT", "COUNT_ES_ERROR", "STATUS_CHECK_DESCR"}.Select(Function(n) f.GridDoc(rowOf(), column(n)).ToString()))
+                    counted.Add(counts())
                     f.GridDoc.CurrentRowIndex = rowOf()
                     f.cmbPR_KVITOK.SelectedIndex = 1
                     f.tbDATE_O.Text = sent
@@ -862,6 +868,7 @@ Public Class Jobs14_FtsTests
                     saved = Rows(db.ConnectionString(), "U172_ES_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CInt(r("FILE_ID")) = fileID)
                     f.GridDoc.CurrentRowIndex = rowOf()
                     f.btnEdit.PerformClick()
+                    counted.Add(counts())
                     f.GridDoc.CurrentRowIndex = rowOf()
                     f.btnDel.PerformClick()
                 End Sub).
@@ -871,6 +878,7 @@ Public Class Jobs14_FtsTests
                         d.btnSaveStatusOK.PerformClick()
                         Dim m = DirectCast(d.GridDoc.DataSource, DataView)(0)
                         stamped = String.Format("{0:dd.MM.yyyy}|{1}", m("DKOR"), m("UID_NAME"))
+                        numbers = String.Join("|", DirectCast(d.GridDoc.DataSource, DataView).Cast(Of DataRowView).Select(Function(r) r("N_PC").ToString()).OrderBy(Function(x) x))
                     End Sub)
                 answers.Yes = True
                 Run(main, "mnu172U_ES_Journal_Click")
@@ -883,6 +891,9 @@ Public Class Jobs14_FtsTests
         ' Both corrections are stamped: «Дата корректировки» today, by the user.
         Dim today = Format(Date.Today, "dd.MM.yyyy") & "|Пользователь"
         Assert.Equal({today, today}, {String.Format("{0:dd.MM.yyyy}|{1}", saved("DKOR"), saved("UID_NAME")), stamped})
+        ' The archive holds both UK's messages: sent, then accepted in «Детализация»; each names its UK.
+        Assert.Equal({"2|2|0|0|Нет", "2|0|2|0|Нет"}, counted)
+        Assert.Equal("2406" & tag & "/1000/0000/1/1|2406" & tag & "/1000/0000/1/2", numbers)
         Assert.DoesNotContain(Rows(db.ConnectionString(), "U172_ES_SELECT").Rows.Cast(Of DataRow), Function(r) CInt(r("FILE_ID")) = fileID)
     End Sub
 
