@@ -649,6 +649,7 @@ Public Class Frm4512U_ECKR_JOURNAL
     Private Sub FillFieldsCurFile()
         CurrentFILE_ID = 0
         tbReplyFile.Text = ""
+        strFULLNAME_FILE_FOR_DB = ""
         If GridDoc.CurrentRowIndex >= 0 And GridDocCount > 0 Then
             CurrentFILE_ID = CInt(GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "FILE_ID")))
             ' Runs on every row change, so unsaved edits of status, dates and note are replaced by

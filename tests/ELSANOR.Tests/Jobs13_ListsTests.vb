@@ -123,8 +123,8 @@ Public Class Jobs13_ListsTests
     ' 13.13 4512-У → ЭККР → Формирование электронных сообщений c копиями документов по УК: the e-copy of the credit
     ' agreement is listed (U4512_LIST_ECKR), that of the client's contract's UK is not; chosen, it is written under its
     ' 4512-У name, kept with the copy. 13.14
-    ' Формирование архивных файлов packs it into the day's archive, and 13.15 Журнал регистрации архивных файлов shows
-    ' that archive in its fields (U4512_ECKR_SELECT answers every column the journal reads).
+    ' Формирование архивных файлов, run twice, packs it into the day's archives _001 and _002, and 13.15 Журнал регистрации
+    ' архивных файлов shows _001 in its fields (U4512_ECKR_SELECT answers every column the journal reads).
     <Fact>
     Public Sub Eckr_WritesTheChosenElectronicCopy()
         Dim nPs As String = Nothing, psID As Integer, contractID As Integer, filesID As Integer
@@ -181,8 +181,10 @@ Public Class Jobs13_ListsTests
         Dim archives = NewFolder(), texts As New List(Of String), shown As String = Nothing
         ' 13.15 «Детализация»: the first copy is saved accepted with the FTS receipt picked; the second, shown next, saved
         ' refused keeps no receipt (not the first's).
-        Dim receipt = Path.Combine(NewFolder(), "EK26120001_receipt.xml"), fileID As Integer, copies As Integer() = Nothing
+        Dim receipt = Path.Combine(NewFolder(), "EK26120001_receipt.xml"), fileID As Integer, copies As Integer() = Nothing, arjs As String() = Nothing
+        Dim notice = Path.Combine(NewFolder(), "UVPSKR_notice_001.xml")
         File.WriteAllText(receipt, "<KVIT/>")
+        File.WriteAllText(notice, "<UV/>")
         main = MainWindow()
         Dim kept = {Common.gPathToECK4512U_KA_Secret, Common.gPathToECK4512U_ARJ, gPathTemp}
         Common.gPathToECK4512U_KA_Secret = folder
@@ -194,19 +196,32 @@ Public Class Jobs13_ListsTests
                     f.cmbFIO.Text = "Иванов И.И."
                     f.tbDOLGNOST.Text = "Начальник отдела"
                     f.tbTELEFON.Text = "100-00-00"
-                    f.btnSelectAll.PerformClick()
-                    f.btnMakeFile.PerformClick()
+                    For n = 1 To 2
+                        f.btnSelectAll.PerformClick()
+                        f.btnMakeFile.PerformClick()
+                    Next
                 End Sub)
                 answers.Yes = True
                 Run(main, "mnuECKR_Arj_Click")
                 texts.AddRange(answers.Texts)
             End Using
-            Dim arj = Path.GetFileName(Directory.GetFiles(archives).Single())
+            arjs = Directory.GetFiles(archives).Select(Function(a) Path.GetFileName(a)).OrderBy(Function(a) a).ToArray()
+            Dim arj = arjs(0)
             Using answers = New ModalAnswers().
                 Answer(Of Frm4512U_ECKR_JOURNAL)(
                     Sub(f)
                         Dim rows = Field(Of DataSet)(f, "DS").Tables(0).Rows.Cast(Of DataRow).ToList()
-                        Dim i = rows.FindIndex(Function(r) CStr(r("ARJFILENAME")) = arj)
+                        Dim i = rows.FindIndex(Function(r) CStr(r("ARJFILENAME")) = arj), j = rows.FindIndex(Function(r) CStr(r("ARJFILENAME")) = arjs(1))
+                        ' _001 saved accepted with the CB's notice; _002, made current after it, saved refused keeps none (not _001's).
+                        f.GridDoc.CurrentRowIndex = i
+                        f.tbReplyFile.Text = notice
+                        f.cmbPR_KVITOK.SelectedIndex = 1
+                        f.btnSave.PerformClick()
+                        f.GridDoc.CurrentRowIndex = j
+                        f.cmbPR_KVITOK.SelectedIndex = 2
+                        f.tbPRIM.Text = "Не принят"
+                        f.btnSave.PerformClick()
+                        rows = Field(Of DataSet)(f, "DS").Tables(0).Rows.Cast(Of DataRow).ToList()
                         f.GridDoc.CurrentRowIndex = i
                         shown = Format(rows(i)("DATE_O"), "dd.MM.yyyy") & " " & f.tbDATE_O.Text
                         fileID = CInt(rows(i)("FILE_ID"))
@@ -233,6 +248,9 @@ Public Class Jobs13_ListsTests
         End Try
         Assert.DoesNotContain(texts, Function(t) t.Contains("Ошибка"))
         Assert.Matches("^(\d\d\.\d\d\.\d{4}) \1$", shown)
+        Dim journal = Rows(db.ConnectionString(), "U4512_ECKR_SELECT").Rows.Cast(Of DataRow).ToList()
+        Assert.Equal({Path.GetFileName(notice) & "|True", "|False"},
+                     arjs.Select(Function(a) journal.Single(Function(r) CStr(r("ARJFILENAME")) = a)).Select(Function(r) r("REPLY_FILENAME").ToString() & "|" & (Not IsDBNull(r("REPLY"))).ToString()))
         Dim saved = Rows(db.ConnectionString(), "U4512_ECKR_DETAILS_SELECT_BY_FILE_ID", "@FILE_ID", fileID).Rows.Cast(Of DataRow).ToList()
         Assert.Equal({Path.GetFileName(receipt) & "|0|True", "|1|False"},
                      copies.Select(Function(n) saved.Single(Function(r) CInt(r("NPP_ID")) = n)).Select(Function(r) r("REPLY_FILENAME").ToString() & "|" & r("STATUS_CHECK").ToString() & "|" & (Not IsDBNull(r("REPLY"))).ToString()))
