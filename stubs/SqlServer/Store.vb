@@ -428,11 +428,11 @@ Public Class SqlStore
                 Case "UPDATE", "SET", "DELETE", "CLOSE", "AUTHORISE"
                     Dim rows = t.Rows.Where(Function(r) IsKeyRow(r, passed, key)).ToList()
                     ' A journal's «Удалить все» (UVED_*_LOG_DELETE) removes the rows its list shows, «Действия» @TYPE too; a summary
-                    ' notice (its journal counts X_COUNT) goes whole: every row of its client and DATE_MAKE (Notice).
+                    ' notice (its journal counts its items: NoticeCount) goes whole: every row of its client and DATE_MAKE (Notice).
                     If name.StartsWith("UVED_") AndAlso name.EndsWith("_LOG_DELETE") Then
                         Dim list = name.Replace("_DELETE", "_SELECT")
                         rows = rows.Where(Filtered(list, Function(r) True, passed)).ToList()
-                        If procs(list).Sets(0).Any(Function(c) c.EndsWith("_COUNT")) Then
+                        If NoticeCount(procs(list).Sets(0), rows) >= 0 Then
                             Dim notices = New HashSet(Of String)(rows.Select(AddressOf Notice))
                             rows = t.Rows.Where(Function(r) notices.Contains(Notice(r))).ToList()
                         End If
@@ -4055,11 +4055,17 @@ Public Class SqlStore
         Return res
     End Function
 
-    ''' <summary>A summary notice's journal (UVED_*_LOG_SELECT answering a count X_COUNT of payments, DT, forms or UK) lists each
-    ''' notice once, its generator logging one row per item.</summary>
+    ''' <summary>A summary notice's journal (UVED_*_LOG_SELECT answering a count of payments, DT, forms or UK: NoticeCount) lists
+    ''' each notice once, its generator logging one row per item.</summary>
     Private Shared Sub OnePerNotice(rs As ResultSet, rows As List(Of Dictionary(Of String, Object)))
-        OnePer(rs, rs.Columns.FindIndex(Function(c) c.EndsWith("_COUNT")), rows.Select(AddressOf Notice).ToList())
+        OnePer(rs, NoticeCount(rs.Columns, rows), rows.Select(AddressOf Notice).ToList())
     End Sub
+
+    ''' <summary>The count a summary notice's journal answers (of its columns, X_COUNT or COUNT_X), its rows logging nothing
+    ''' under it; none: -1.</summary>
+    Private Shared Function NoticeCount(columns As List(Of String), rows As List(Of Dictionary(Of String, Object))) As Integer
+        Return columns.FindIndex(Function(c) (c.EndsWith("_COUNT") OrElse c.StartsWith("COUNT_")) AndAlso rows.All(Function(r) TypeOf Cell(r, c) Is DBNull))
+    End Function
 
     ''' <summary>The rows of a set with a count (its column count; none: -1) one per key (keys: the rows', in order): the first,
     ''' with their number.</summary>
