@@ -154,7 +154,7 @@ Public Class Jobs12_LettersTests
     ' (600 - 250 + 100 - 50), and «Сальдо: Нулевое» leaves it out; 12.15 Письма с информацией об истекшем УК fills its
     ' tags with it, and 12.15, 12.16 give 12.14's saldo (12.15's letter logged, no longer listed under «не формировались»);
     ' 12.21, 12.22 Уведомления о скором наступлении / о наступивших ожидаемых сроках give it in their table. The summary
-    ' letters list the client once, one letter naming both its UK.
+    ' letters list the client once, one letter naming both its UK, which 12.16's journal (12.23) lists once with its count.
     <Fact>
     Public Sub UkLetters_FillTheirTableWithTheClientsUk()
         Dim uk = ClientsWithUks("ООО «Баланс»", #10/31/2026#)(1), client = CInt(Rows(db.ConnectionString(), "UK_SELECT", "@PS_ID", uk).Rows(0)("RESIDENT_ID"))
@@ -174,7 +174,7 @@ Public Class Jobs12_LettersTests
         Assert.Contains("|Номер УК: 26030014/1481/0000/1/1|Дата УК: 10.03.2026|Номер контракта: К-14|", Letter(Of FrmUVED_ENDPS)("ООО «Баланс» 2"))
         ' The client's second expired UK, of a zero saldo: 12.15 «Сальдо: Положительное» leaves it out, 12.16 names both in one
         ' letter, logged under each UK, and «Положительное» (of any status, the client now logged) the first alone.
-        Dim second = UkOf(client, "ООО «Баланс» 2", 99, #10/31/2026#)
+        UkOf(client, "ООО «Баланс» 2", 99, #10/31/2026#)
         Assert.Equal(2, MakeLetters(Of FrmUVED_ENDPS)("ООО «Баланс» 2").Letters.Length) ' file names never saved: one file a UK
         Dim positiveLogged = Sub(f As FrmUVED_ENDPS)
                                  f.rbtnPlus.Checked = True
@@ -186,7 +186,27 @@ Public Class Jobs12_LettersTests
         Assert.Contains("|Количество УК, включённых в письмо: 2|", summary)
         Assert.Contains("|26030014/1481/0000/1/1|10.03.2026|К-14|02.03.2026|840|", summary)
         Assert.Contains("|31.10.2026|400,00|Partner GmbH|276|26030099/1481/0000/1/1|10.03.2026|К-99|", summary)
-        Assert.Equal({uk, second}, Rows(db.ConnectionString(), "UVED_ALL_ENDPS_LOG_SELECT", "@RESIDENT_ID", client).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r("PS_ID"))))
+        ' 12.23: its journal lists each letter once with its number of UK (the first client's, of one UK, too); «Удалить» removes
+        ' the current letter whole.
+        Letter(Of FrmUVED_ALL_ENDPS)("ООО «Баланс»", Sub(f) f.chkboxToLog.Checked = True)
+        Dim journal As New List(Of String)
+        Using answers = New ModalAnswers With {.Yes = True}
+            answers.Answer(Of FrmUVED_ALL_ENDPS_LOG)(
+                Sub(f)
+                    Dim ours = Function() f.GridDoc.Rows.Cast(Of DataGridViewRow).Where(Function(r) r.Cells("NAMER").FormattedValue.ToString().StartsWith("ООО «Баланс»")).ToList()
+                    Dim listed = Function() String.Join(", ", ours().Select(Function(r) r.Cells("NAMER").FormattedValue.ToString().Trim() & ": " & r.Cells("COUNT_PS").FormattedValue.ToString()))
+                    journal.Add(listed())
+                    f.GridDoc.CurrentCell = ours().First().Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+                    f.BtnDel.PerformClick()
+                    journal.Add(listed())
+                End Sub)
+            Try
+                Run(MainWindow(), "MnuLetter_All_EndPS_Log_Click")
+            Finally
+                CloseMainWindow()
+            End Try
+        End Using
+        Assert.Equal({"ООО «Баланс» 2: 2, ООО «Баланс»: 1", "ООО «Баланс»: 1"}, journal)
         Dim positiveAny = Sub(f As FrmUVED_ALL_ENDPS)
                               f.rbtnPlus.Checked = True
                               f.CmbStatusUved.SelectedIndex = 0
