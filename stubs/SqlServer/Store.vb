@@ -504,10 +504,10 @@ Public Class SqlStore
                     row(letters.Columns.IndexOf("DATE_MAKE")) = journaled(Function(c) If(letters.Columns.Contains(c), row(letters.Columns.IndexOf(c)), DBNull.Value))
                 Next
             End If
-            ' A summary list of letters (*_SELECT_UVED_* counting the client's payments, UK, DT, forms or violations: X_COUNT, COUNT_X)
+            ' A summary list of letters (*_SELECT_UVED_* counting the client's payments, UK, DT, forms or violations: NoticeCount)
             ' lists each client once per record of NoticeKeys its line answers (12.17's period), its letter covering all those records
             ' (its window reads them with _FOR_RESIDENT / _LIST*).
-            If name.Contains("_SELECT_UVED_") AndAlso selected IsNot Nothing Then OnePer(res.Sets(0), res.Sets(0).Columns.FindIndex(Function(c) c.EndsWith("_COUNT") OrElse c.StartsWith("COUNT_")),
+            If name.Contains("_SELECT_UVED_") AndAlso selected IsNot Nothing Then OnePer(res.Sets(0), NoticeCount(res.Sets(0).Columns, selected),
                 selected.Select(Function(r) String.Join("|", {"RESIDENT_ID"}.Concat(NoticeKeys.Where(Function(c) info.Sets.Count > 0 AndAlso info.Sets(0).Contains(c))).Select(Function(c) Normal(Cell(r, c))))).ToList())
             If (name = "SPR_CONFIRM_SELECT_SPD" OrElse name = "SPR_VAL_OPR_SELECT_SVO" OrElse name = "SPR_CONFIRM_SELECT_HEADER_SPR") AndAlso res.Sets.Count > 0 Then OnePerCertificate(res.Sets(0), name.StartsWith("SPR_CONFIRM"))
             ' An electronic copy's NAME_PATH_URL, as its lists show it: the path or URL, else the name of the file kept here.
@@ -4062,8 +4062,8 @@ Public Class SqlStore
         OnePer(rs, NoticeCount(rs.Columns, rows), rows.Select(AddressOf Notice).ToList())
     End Sub
 
-    ''' <summary>The count a summary notice's journal answers (of its columns, X_COUNT or COUNT_X), its rows logging nothing
-    ''' under it; none: -1.</summary>
+    ''' <summary>The count a summary list of letters or a summary notice's journal answers (of its columns, X_COUNT or COUNT_X),
+    ''' its rows keeping nothing under it; none: -1.</summary>
     Private Shared Function NoticeCount(columns As List(Of String), rows As List(Of Dictionary(Of String, Object))) As Integer
         Return columns.FindIndex(Function(c) (c.EndsWith("_COUNT") OrElse c.StartsWith("COUNT_")) AndAlso rows.All(Function(r) TypeOf Cell(r, c) Is DBNull))
     End Function
