@@ -134,6 +134,18 @@ Friend Module Jobs
         FFrmSearch = Nothing
     End Sub
 
+    ''' <summary>Runs a step as an auditor (read-only): the signed-in user gets the auditor flag, restored after.</summary>
+    Public Sub AsAuditor(action As System.Action)
+        Dim audit = GetType(BCCAS.Security.User).GetField("Audit", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Dim user = BCCAS.Current.User, signed = audit.GetValue(user)
+        audit.SetValue(user, True)
+        Try
+            action()
+        Finally
+            audit.SetValue(user, signed)
+        End Try
+    End Sub
+
     Public Function Rows(connection As String, procedure As String, ParamArray values As Object()) As DataTable
         Using con As New SqlConnection(connection)
             con.Open()
