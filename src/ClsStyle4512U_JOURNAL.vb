@@ -30,18 +30,18 @@ Public Class ClsStyle4512U_JOURNAL
                     ' The selected row uses LightGreen in place of Green, and Tomato in place of
                     ' Red below.
                     If posCurrent <> rowNum Then
-                        Dim myBrush As New SolidBrush(System.Drawing.Color.Green)
+                        Dim myBrush As System.Drawing.Brush = System.Drawing.Brushes.Green
                         foreBrush = myBrush
                     Else
-                        Dim myBrush As New SolidBrush(System.Drawing.Color.LightGreen)
+                        Dim myBrush As System.Drawing.Brush = System.Drawing.Brushes.LightGreen
                         foreBrush = myBrush
                     End If
                 ElseIf dataRowView.Item(_ValuePR_KVITOK) = "2" Then
                     If posCurrent <> rowNum Then
-                        Dim myBrush As New SolidBrush(System.Drawing.Color.Red)
+                        Dim myBrush As System.Drawing.Brush = System.Drawing.Brushes.Red
                         foreBrush = myBrush
                     Else
-                        Dim myBrush As New SolidBrush(System.Drawing.Color.Tomato)
+                        Dim myBrush As System.Drawing.Brush = System.Drawing.Brushes.Tomato
                         foreBrush = myBrush
                     End If
                 End If
