@@ -25,18 +25,18 @@ Public Class ClsStyle4512U_JOURNALD
             ' The null test comes first, so null rows never reach the comparison with 1.
             If IsDBNull(dataRowView.Item(_valueSTATUS_CHECK)) Then
                 If posCurrent <> rowNum Then
-                    Dim myBrush As New SolidBrush(System.Drawing.Color.Green)
+                    Dim myBrush As Brush = System.Drawing.Brushes.Green
                     foreBrush = myBrush
                 Else
-                    Dim myBrush As New SolidBrush(System.Drawing.Color.LightGreen)
+                    Dim myBrush As Brush = System.Drawing.Brushes.LightGreen
                     foreBrush = myBrush
                 End If
             ElseIf dataRowView.Item(_valueSTATUS_CHECK) = 1 Then
                 If posCurrent <> rowNum Then
-                    Dim myBrush As New SolidBrush(System.Drawing.Color.Red)
+                    Dim myBrush As Brush = System.Drawing.Brushes.Red
                     foreBrush = myBrush
                 Else
-                    Dim myBrush As New SolidBrush(System.Drawing.Color.Tomato)
+                    Dim myBrush As Brush = System.Drawing.Brushes.Tomato
                     foreBrush = myBrush
                 End If
             End If
