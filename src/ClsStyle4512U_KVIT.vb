@@ -25,12 +25,12 @@ Public Class ClsStyle4512U_KVIT
             Dim posCurrent As Integer = _DG.CurrentRowIndex
             ' Only the first suffix starts with a space. With _ES "ABC", the matches are "ABC не
             ' принято" and "ABCУведомление".
-            If dataRowView.Item(_valueSTATUS_CHECK) = _ES & " не принято" Or dataRowView.Item(_valueSTATUS_CHECK) = _ES & "Уведомление" Then
+            If Convert.ToString(dataRowView.Item(_valueSTATUS_CHECK)) = _ES & " не принято" Or Convert.ToString(dataRowView.Item(_valueSTATUS_CHECK)) = _ES & "Уведомление" Then
                 If posCurrent <> rowNum Then
-                    Dim myBrush As New SolidBrush(System.Drawing.Color.Red)
+                    Dim myBrush As System.Drawing.Brush = System.Drawing.Brushes.Red
                     foreBrush = myBrush
                 Else
-                    Dim myBrush As New SolidBrush(System.Drawing.Color.Tomato)
+                    Dim myBrush As System.Drawing.Brush = System.Drawing.Brushes.Tomato
                     foreBrush = myBrush
                 End If
             End If
