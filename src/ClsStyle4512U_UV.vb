@@ -20,12 +20,12 @@ Public Class ClsStyle4512U_UV
             Dim posCurrent As Integer = _DG.CurrentRowIndex
             ' There is no trimming here, so surrounding spaces prevent a match. This text also
             ' differs from the "не принято" suffix checked by ClsStyle4512U_KVIT.
-            If dataRowView.Item(_valueSTATUS_CHECK) = "не принят" Then
+            If Not IsDBNull(dataRowView.Item(_valueSTATUS_CHECK)) AndAlso dataRowView.Item(_valueSTATUS_CHECK) = "не принят" Then
                 If posCurrent <> rowNum Then
-                    Dim myBrush As New SolidBrush(System.Drawing.Color.Red)
+                    Dim myBrush As System.Drawing.Brush = System.Drawing.Brushes.Red
                     foreBrush = myBrush
                 Else
-                    Dim myBrush As New SolidBrush(System.Drawing.Color.Tomato)
+                    Dim myBrush As System.Drawing.Brush = System.Drawing.Brushes.Tomato
                     foreBrush = myBrush
                 End If
             End If
