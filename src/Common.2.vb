@@ -702,10 +702,10 @@ Partial Module Common
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
 			' sRet.Trim is compared with the number 1, so the text is converted to a number first.
-			' "1", " 01" and "1.0" all turn the flag on, and "0" or "2" turn it off. The value
-			' must be numeric text, because no handler is active here if the conversion fails.
+			' "1", " 01" and "1.0" all turn the flag on, and "0" or "2" turn it off. Text that
+			' is not numeric turns it off as well.
 			' Every I_, P_, UP_ and RESOL_ block below uses the same numeric comparison.
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln117_1_3_HANDE = True
 			Else
 				bln117_1_3_HANDE = False
@@ -720,7 +720,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_117_1_3_SPR_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln117_1_3_SPR_HANDE = True
 			Else
 				bln117_1_3_SPR_HANDE = False
@@ -734,7 +734,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_117_1_3_OPL_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln117_1_3_OPL_HANDE = True
 			Else
 				bln117_1_3_OPL_HANDE = False
@@ -749,7 +749,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_117_2_4_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln117_2_4_HANDE = True
 			Else
 				bln117_2_4_HANDE = False
@@ -763,7 +763,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_117_2_4_SPR_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln117_2_4_SPR_HANDE = True
 			Else
 				bln117_2_4_SPR_HANDE = False
@@ -776,7 +776,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_117_2_4_OPL_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln117_2_4_OPL_HANDE = True
 			Else
 				bln117_2_4_OPL_HANDE = False
@@ -790,7 +790,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_117_3_14_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln117_3_14_HANDE = True
 			Else
 				bln117_3_14_HANDE = False
@@ -804,7 +804,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_117_3_15_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln117_3_15_HANDE = True
 			Else
 				bln117_3_15_HANDE = False
@@ -818,7 +818,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_117_4_10_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln117_4_10_HANDE = True
 			Else
 				bln117_4_10_HANDE = False
@@ -832,7 +832,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "P_258_2_4_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln258_2_4_HANDE = True
 			Else
 				bln258_2_4_HANDE = False
@@ -845,7 +845,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "P_258_2_7_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln258_2_7_HANDE = True
 			Else
 				bln258_2_7_HANDE = False
@@ -858,7 +858,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "P_258_2_7_SPR_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln258_2_7_SPR_HANDE = True
 			Else
 				bln258_2_7_SPR_HANDE = False
@@ -871,7 +871,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "P_258_2_7_OPL_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln258_2_7_OPL_HANDE = True
 			Else
 				bln258_2_7_OPL_HANDE = False
@@ -885,7 +885,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "P_258_2_17_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln258_2_17_HANDE = True
 			Else
 				bln258_2_17_HANDE = False
@@ -900,7 +900,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_2_3_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_2_3_HANDE = True
 			Else
 				bln138_2_3_HANDE = False
@@ -914,7 +914,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_2_3_SPR_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_2_3_SPR_HANDE = True
 			Else
 				bln138_2_3_SPR_HANDE = False
@@ -927,7 +927,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_2_3_OPL_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_2_3_OPL_HANDE = True
 			Else
 				bln138_2_3_OPL_HANDE = False
@@ -941,7 +941,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_2_5_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_2_5_HANDE = True
 			Else
 				bln138_2_5_HANDE = False
@@ -954,7 +954,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_2_5_SPR_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_2_5_SPR_HANDE = True
 			Else
 				bln138_2_5_SPR_HANDE = False
@@ -967,7 +967,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_2_5_OPL_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_2_5_OPL_HANDE = True
 			Else
 				bln138_2_5_OPL_HANDE = False
@@ -981,7 +981,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_2_6_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_2_6_HANDE = True
 			Else
 				bln138_2_6_HANDE = False
@@ -994,7 +994,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_2_6_SPR_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_2_6_SPR_HANDE = True
 			Else
 				bln138_2_6_SPR_HANDE = False
@@ -1007,7 +1007,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_2_6_OPL_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_2_6_OPL_HANDE = True
 			Else
 				bln138_2_6_OPL_HANDE = False
@@ -1021,7 +1021,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_2_9_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_2_9_HANDE = True
 			Else
 				bln138_2_9_HANDE = False
@@ -1034,7 +1034,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_2_9_SPR_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_2_9_SPR_HANDE = True
 			Else
 				bln138_2_9_SPR_HANDE = False
@@ -1047,7 +1047,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_2_9_OPL_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_2_9_OPL_HANDE = True
 			Else
 				bln138_2_9_OPL_HANDE = False
@@ -1061,7 +1061,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_3_8_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_3_8_HANDE = True
 			Else
 				bln138_3_8_HANDE = False
@@ -1074,7 +1074,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_3_8_SPR_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_3_8_SPR_HANDE = True
 			Else
 				bln138_3_8_SPR_HANDE = False
@@ -1087,7 +1087,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_3_8_OPL_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_3_8_OPL_HANDE = True
 			Else
 				bln138_3_8_OPL_HANDE = False
@@ -1101,7 +1101,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_3_10_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_3_10_HANDE = True
 			Else
 				bln138_3_10_HANDE = False
@@ -1114,7 +1114,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_3_10_SPR_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_3_10_SPR_HANDE = True
 			Else
 				bln138_3_10_SPR_HANDE = False
@@ -1127,7 +1127,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_3_10_OPL_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_3_10_OPL_HANDE = True
 			Else
 				bln138_3_10_OPL_HANDE = False
@@ -1141,7 +1141,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_3_11_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_3_11_HANDE = True
 			Else
 				bln138_3_11_HANDE = False
@@ -1154,7 +1154,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_3_11_SPR_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_3_11_SPR_HANDE = True
 			Else
 				bln138_3_11_SPR_HANDE = False
@@ -1167,7 +1167,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_3_11_OPL_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_3_11_OPL_HANDE = True
 			Else
 				bln138_3_11_OPL_HANDE = False
@@ -1181,7 +1181,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_3_15_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_3_15_HANDE = True
 			Else
 				bln138_3_15_HANDE = False
@@ -1194,7 +1194,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_3_15_SPR_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_3_15_SPR_HANDE = True
 			Else
 				bln138_3_15_SPR_HANDE = False
@@ -1207,7 +1207,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_3_15_OPL_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_3_15_OPL_HANDE = True
 			Else
 				bln138_3_15_OPL_HANDE = False
@@ -1221,7 +1221,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_6_5_1_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_6_5_1_HANDE = True
 			Else
 				bln138_6_5_1_HANDE = False
@@ -1234,7 +1234,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_6_5_1_SPR_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_6_5_1_SPR_HANDE = True
 			Else
 				bln138_6_5_1_SPR_HANDE = False
@@ -1247,7 +1247,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_6_5_1_OPL_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_6_5_1_OPL_HANDE = True
 			Else
 				bln138_6_5_1_OPL_HANDE = False
@@ -1261,7 +1261,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_6_5_2_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_6_5_2_HANDE = True
 			Else
 				bln138_6_5_2_HANDE = False
@@ -1274,7 +1274,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_6_5_2_SPR_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_6_5_2_SPR_HANDE = True
 			Else
 				bln138_6_5_2_SPR_HANDE = False
@@ -1287,7 +1287,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_6_5_2_OPL_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_6_5_2_OPL_HANDE = True
 			Else
 				bln138_6_5_2_OPL_HANDE = False
@@ -1301,7 +1301,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_6_5_3_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_6_5_3_HANDE = True
 			Else
 				bln138_6_5_3_HANDE = False
@@ -1314,7 +1314,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_6_5_3_SPR_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_6_5_3_SPR_HANDE = True
 			Else
 				bln138_6_5_3_SPR_HANDE = False
@@ -1327,7 +1327,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_6_5_3_OPL_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_6_5_3_OPL_HANDE = True
 			Else
 				bln138_6_5_3_OPL_HANDE = False
@@ -1341,7 +1341,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_6_5_4_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_6_5_4_HANDE = True
 			Else
 				bln138_6_5_4_HANDE = False
@@ -1355,7 +1355,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_6_5_5_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_6_5_5_HANDE = True
 			Else
 				bln138_6_5_5_HANDE = False
@@ -1369,7 +1369,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_6_5_6_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_6_5_6_HANDE = True
 			Else
 				bln138_6_5_6_HANDE = False
@@ -1383,7 +1383,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_6_5_7_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_6_5_7_HANDE = True
 			Else
 				bln138_6_5_7_HANDE = False
@@ -1396,7 +1396,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_6_12_1_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_6_12_1_HANDE = True
 			Else
 				bln138_6_12_1_HANDE = False
@@ -1409,7 +1409,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_6_12_4_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_6_12_4_HANDE = True
 			Else
 				bln138_6_12_4_HANDE = False
@@ -1423,7 +1423,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_11_10_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_11_10_HANDE = True
 			Else
 				bln138_11_10_HANDE = False
@@ -1436,7 +1436,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_11_10_SPR_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_11_10_SPR_HANDE = True
 			Else
 				bln138_11_10_SPR_HANDE = False
@@ -1449,7 +1449,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_11_10_OPL_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_11_10_OPL_HANDE = True
 			Else
 				bln138_11_10_OPL_HANDE = False
@@ -1463,7 +1463,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_12_5_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_12_5_HANDE = True
 			Else
 				bln138_12_5_HANDE = False
@@ -1476,7 +1476,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_12_5_SPR_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_12_5_SPR_HANDE = True
 			Else
 				bln138_12_5_SPR_HANDE = False
@@ -1489,7 +1489,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_12_5_OPL_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_12_5_OPL_HANDE = True
 			Else
 				bln138_12_5_OPL_HANDE = False
@@ -1503,7 +1503,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_12_6_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_12_6_HANDE = True
 			Else
 				bln138_12_6_HANDE = False
@@ -1516,7 +1516,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_12_6_SPR_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_12_6_SPR_HANDE = True
 			Else
 				bln138_12_6_SPR_HANDE = False
@@ -1529,7 +1529,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_12_6_OPL_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_12_6_OPL_HANDE = True
 			Else
 				bln138_12_6_OPL_HANDE = False
@@ -1543,7 +1543,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_16_3_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_16_3_HANDE = True
 			Else
 				bln138_16_3_HANDE = False
@@ -1556,7 +1556,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_16_3_SPR_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_16_3_SPR_HANDE = True
 			Else
 				bln138_16_3_SPR_HANDE = False
@@ -1569,7 +1569,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_16_3_OPL_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_16_3_OPL_HANDE = True
 			Else
 				bln138_16_3_OPL_HANDE = False
@@ -1583,7 +1583,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_8_4_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_8_4_HANDE = True
 			Else
 				bln138_8_4_HANDE = False
@@ -1596,7 +1596,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_8_8_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_8_8_HANDE = True
 			Else
 				bln138_8_8_HANDE = False
@@ -1609,7 +1609,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_9_1_2_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_9_1_2_HANDE = True
 			Else
 				bln138_9_1_2_HANDE = False
@@ -1622,7 +1622,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_9_2_1_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_9_2_1_HANDE = True
 			Else
 				bln138_9_2_1_HANDE = False
@@ -1635,7 +1635,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_9_2_2_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_9_2_2_HANDE = True
 			Else
 				bln138_9_2_2_HANDE = False
@@ -1648,7 +1648,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_9_7_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_9_7_HANDE = True
 			Else
 				bln138_9_7_HANDE = False
@@ -1661,7 +1661,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_9_8_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_9_8_HANDE = True
 			Else
 				bln138_9_8_HANDE = False
@@ -1675,7 +1675,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_14_2_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_14_2_HANDE = True
 			Else
 				bln138_14_2_HANDE = False
@@ -1691,7 +1691,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "UP_79_1_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln79_1_HANDE = True
 			Else
 				bln79_1_HANDE = False
@@ -1705,7 +1705,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "UP_79_2_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln79_2_HANDE = True
 			Else
 				bln79_2_HANDE = False
@@ -1721,7 +1721,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "RESOL_2433_3_V_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln2433_3_V_HANDE = True
 			Else
 				bln2433_3_V_HANDE = False
@@ -1734,7 +1734,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "RESOL_2433_4_A_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln2433_4_A_HANDE = True
 			Else
 				bln2433_4_A_HANDE = False
@@ -1747,7 +1747,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "RESOL_1681_1_B_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln1681_1_B_HANDE = True
 			Else
 				bln1681_1_B_HANDE = False
@@ -1762,7 +1762,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_2_1_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_2_1_HANDE = True
 			Else
 				bln181_2_1_HANDE = False
@@ -1775,7 +1775,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_2_1_SPR_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_2_1_SPR_HANDE = True
 			Else
 				bln181_2_1_SPR_HANDE = False
@@ -1789,7 +1789,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_2_1_OPL_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_2_1_OPL_HANDE = True
 			Else
 				bln181_2_1_OPL_HANDE = False
@@ -1804,7 +1804,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_2_20_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_2_20_HANDE = True
 			Else
 				bln181_2_20_HANDE = False
@@ -1817,7 +1817,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_2_20_SPR_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_2_20_SPR_HANDE = True
 			Else
 				bln181_2_20_SPR_HANDE = False
@@ -1830,7 +1830,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_2_20_OPL_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_2_20_OPL_HANDE = True
 			Else
 				bln181_2_20_OPL_HANDE = False
@@ -1844,7 +1844,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_2_22_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_2_22_HANDE = True
 			Else
 				bln181_2_22_HANDE = False
@@ -1857,7 +1857,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_2_22_SPR_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_2_22_SPR_HANDE = True
 			Else
 				bln181_2_22_SPR_HANDE = False
@@ -1870,7 +1870,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_2_22_OPL_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_2_22_OPL_HANDE = True
 			Else
 				bln181_2_22_OPL_HANDE = False
@@ -1884,7 +1884,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_2_23_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_2_23_HANDE = True
 			Else
 				bln181_2_23_HANDE = False
@@ -1897,7 +1897,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_2_23_SPR_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_2_23_SPR_HANDE = True
 			Else
 				bln181_2_23_SPR_HANDE = False
@@ -1910,7 +1910,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_2_23_OPL_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_2_23_OPL_HANDE = True
 			Else
 				bln181_2_23_OPL_HANDE = False
@@ -1924,7 +1924,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_2_24_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_2_24_HANDE = True
 			Else
 				bln181_2_24_HANDE = False
@@ -1937,7 +1937,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_2_24_SPR_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_2_24_SPR_HANDE = True
 			Else
 				bln181_2_24_SPR_HANDE = False
@@ -1950,7 +1950,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_2_24_OPL_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_2_24_OPL_HANDE = True
 			Else
 				bln181_2_24_OPL_HANDE = False
@@ -1965,7 +1965,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_5_7_1_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_5_7_1_HANDE = True
 			Else
 				bln181_5_7_1_HANDE = False
@@ -1978,7 +1978,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_5_7_1_SPR_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_5_7_1_SPR_HANDE = True
 			Else
 				bln181_5_7_1_SPR_HANDE = False
@@ -1991,7 +1991,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_5_7_1_OPL_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_5_7_1_OPL_HANDE = True
 			Else
 				bln181_5_7_1_OPL_HANDE = False
@@ -2005,7 +2005,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_5_7_2_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_5_7_2_HANDE = True
 			Else
 				bln181_5_7_2_HANDE = False
@@ -2018,7 +2018,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_5_7_2_SPR_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_5_7_2_SPR_HANDE = True
 			Else
 				bln181_5_7_2_SPR_HANDE = False
@@ -2031,7 +2031,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_5_7_2_OPL_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_5_7_2_OPL_HANDE = True
 			Else
 				bln181_5_7_2_OPL_HANDE = False
@@ -2046,7 +2046,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_5_7_3_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_5_7_3_HANDE = True
 			Else
 				bln181_5_7_3_HANDE = False
@@ -2059,7 +2059,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_5_7_3_SPR_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_5_7_3_SPR_HANDE = True
 			Else
 				bln181_5_7_3_SPR_HANDE = False
@@ -2072,7 +2072,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_5_7_3_OPL_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_5_7_3_OPL_HANDE = True
 			Else
 				bln181_5_7_3_OPL_HANDE = False
@@ -2087,7 +2087,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_5_7_4_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_5_7_4_HANDE = True
 			Else
 				bln181_5_7_4_HANDE = False
@@ -2100,7 +2100,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_5_7_4_SPR_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_5_7_4_SPR_HANDE = True
 			Else
 				bln181_5_7_4_SPR_HANDE = False
@@ -2113,7 +2113,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_5_7_4_OPL_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_5_7_4_OPL_HANDE = True
 			Else
 				bln181_5_7_4_OPL_HANDE = False
@@ -2129,7 +2129,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_5_7_5_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_5_7_5_HANDE = True
 			Else
 				bln181_5_7_5_HANDE = False
@@ -2143,7 +2143,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_5_7_6_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_5_7_6_HANDE = True
 			Else
 				bln181_5_7_6_HANDE = False
@@ -2158,7 +2158,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_5_7_7_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_5_7_7_HANDE = True
 			Else
 				bln181_5_7_7_HANDE = False
@@ -2173,7 +2173,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_5_7_8_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_5_7_8_HANDE = True
 			Else
 				bln181_5_7_8_HANDE = False
@@ -2187,7 +2187,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_5_10_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_5_10_HANDE = True
 			Else
 				bln181_5_10_HANDE = False
@@ -2201,7 +2201,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_7_4_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_7_4_HANDE = True
 			Else
 				bln181_7_4_HANDE = False
@@ -2215,7 +2215,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_7_8_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_7_8_HANDE = True
 			Else
 				bln181_7_8_HANDE = False
@@ -2229,7 +2229,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_7_9_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_7_9_HANDE = True
 			Else
 				bln181_7_9_HANDE = False
@@ -2243,7 +2243,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_8_2_1_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_8_2_1_HANDE = True
 			Else
 				bln181_8_2_1_HANDE = False
@@ -2257,7 +2257,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_8_2_2_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_8_2_2_HANDE = True
 			Else
 				bln181_8_2_2_HANDE = False
@@ -2271,7 +2271,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_8_7_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_8_7_HANDE = True
 			Else
 				bln181_8_7_HANDE = False
@@ -2285,7 +2285,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_8_8_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_8_8_HANDE = True
 			Else
 				bln181_8_8_HANDE = False
@@ -2300,7 +2300,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_10_2_5_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_10_2_5_HANDE = True
 			Else
 				bln181_10_2_5_HANDE = False
@@ -2314,7 +2314,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_10_2_5_SPR_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_10_2_5_SPR_HANDE = True
 			Else
 				bln181_10_2_5_SPR_HANDE = False
@@ -2328,7 +2328,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_10_2_5_OPL_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_10_2_5_OPL_HANDE = True
 			Else
 				bln181_10_2_5_OPL_HANDE = False
@@ -2343,7 +2343,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_10_4_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_10_4_HANDE = True
 			Else
 				bln181_10_4_HANDE = False
@@ -2357,7 +2357,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_10_4_SPR_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_10_4_SPR_HANDE = True
 			Else
 				bln181_10_4_SPR_HANDE = False
@@ -2371,7 +2371,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_10_4_OPL_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_10_4_OPL_HANDE = True
 			Else
 				bln181_10_4_OPL_HANDE = False
@@ -2386,7 +2386,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_10_5_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_10_5_HANDE = True
 			Else
 				bln181_10_5_HANDE = False
@@ -2400,7 +2400,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_10_5_SPR_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_10_5_SPR_HANDE = True
 			Else
 				bln181_10_5_SPR_HANDE = False
@@ -2414,7 +2414,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_10_5_OPL_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_10_5_OPL_HANDE = True
 			Else
 				bln181_10_5_OPL_HANDE = False
@@ -2429,7 +2429,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_10_11_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_10_11_HANDE = True
 			Else
 				bln181_10_11_HANDE = False
@@ -2443,7 +2443,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_10_11_SPR_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_10_11_SPR_HANDE = True
 			Else
 				bln181_10_11_SPR_HANDE = False
@@ -2457,7 +2457,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_10_11_OPL_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_10_11_OPL_HANDE = True
 			Else
 				bln181_10_11_OPL_HANDE = False
@@ -2472,7 +2472,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_10_13_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_10_13_HANDE = True
 			Else
 				bln181_10_13_HANDE = False
@@ -2486,7 +2486,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_10_13_SPR_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_10_13_SPR_HANDE = True
 			Else
 				bln181_10_13_SPR_HANDE = False
@@ -2500,7 +2500,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_10_13_OPL_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_10_13_OPL_HANDE = True
 			Else
 				bln181_10_13_OPL_HANDE = False
@@ -2514,7 +2514,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_12_1_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_12_1_HANDE = True
 			Else
 				bln181_12_1_HANDE = False
@@ -2529,7 +2529,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_14_2_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_14_2_HANDE = True
 			Else
 				bln181_14_2_HANDE = False
@@ -2543,7 +2543,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_14_2_SPR_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_14_2_SPR_HANDE = True
 			Else
 				bln181_14_2_SPR_HANDE = False
@@ -2557,7 +2557,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_14_2_OPL_HANDE", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_14_2_OPL_HANDE = True
 			Else
 				bln181_14_2_OPL_HANDE = False
@@ -2573,7 +2573,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_117_1_3", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln117_1_3_AUTO = True
 			Else
 				bln117_1_3_AUTO = False
@@ -2587,7 +2587,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_117_2_4", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln117_2_4_AUTO = True
 			Else
 				bln117_2_4_AUTO = False
@@ -2601,7 +2601,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_117_3_14", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln117_3_14_AUTO = True
 			Else
 				bln117_3_14_AUTO = False
@@ -2615,7 +2615,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_117_3_15", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln117_3_15_AUTO = True
 			Else
 				bln117_3_15_AUTO = False
@@ -2629,7 +2629,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_117_4_10", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln117_4_10_AUTO = True
 			Else
 				bln117_4_10_AUTO = False
@@ -2643,7 +2643,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "P_258_2_4", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln258_2_4_AUTO = True
 			Else
 				bln258_2_4_AUTO = False
@@ -2657,7 +2657,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "P_258_2_7", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln258_2_7_AUTO = True
 			Else
 				bln258_2_7_AUTO = False
@@ -2671,7 +2671,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "P_258_2_17", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln258_2_17_AUTO = True
 			Else
 				bln258_2_17_AUTO = False
@@ -2685,7 +2685,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_117_1_3_SPR", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln117_1_3_SPR_AUTO = True
 			Else
 				bln117_1_3_SPR_AUTO = False
@@ -2699,7 +2699,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_117_1_3_OPL", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln117_1_3_OPL_AUTO = True
 			Else
 				bln117_1_3_OPL_AUTO = False
@@ -2736,7 +2736,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "P_258_2_7_SPR", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln258_2_7_SPR_AUTO = True
 			Else
 				bln258_2_7_SPR_AUTO = False
@@ -2750,7 +2750,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "P_258_2_7_OPL", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln258_2_7_OPL_AUTO = True
 			Else
 				bln258_2_7_OPL_AUTO = False
@@ -2764,7 +2764,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_117_2_4_SPR", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln117_2_4_SPR_AUTO = True
 			Else
 				bln117_2_4_SPR_AUTO = False
@@ -2777,7 +2777,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_117_2_4_OPL", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln117_2_4_OPL_AUTO = True
 			Else
 				bln117_2_4_OPL_AUTO = False
@@ -2791,7 +2791,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_173_19_1_1", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln173_19_1_1_AUTO = True
 			Else
 				bln173_19_1_1_AUTO = False
@@ -2804,7 +2804,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_173_19_1_2", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln173_19_1_2_AUTO = True
 			Else
 				bln173_19_1_2_AUTO = False
@@ -2817,7 +2817,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_173_19_1_3", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln173_19_1_3_AUTO = True
 			Else
 				bln173_19_1_3_AUTO = False
@@ -2832,7 +2832,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_2_3", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_2_3_AUTO = True
 			Else
 				bln138_2_3_AUTO = False
@@ -2845,7 +2845,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_2_3_SPR", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_2_3_SPR_AUTO = True
 			Else
 				bln138_2_3_SPR_AUTO = False
@@ -2858,7 +2858,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_2_3_OPL", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_2_3_OPL_AUTO = True
 			Else
 				bln138_2_3_OPL_AUTO = False
@@ -2871,7 +2871,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_2_5", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_2_5_AUTO = True
 			Else
 				bln138_2_5_AUTO = False
@@ -2884,7 +2884,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_2_5_SPR", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_2_5_SPR_AUTO = True
 			Else
 				bln138_2_5_SPR_AUTO = False
@@ -2897,7 +2897,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_2_5_OPL", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_2_5_OPL_AUTO = True
 			Else
 				bln138_2_5_OPL_AUTO = False
@@ -2910,7 +2910,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_2_6", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_2_6_AUTO = True
 			Else
 				bln138_2_6_AUTO = False
@@ -2923,7 +2923,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_2_6_SPR", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_2_6_SPR_AUTO = True
 			Else
 				bln138_2_6_SPR_AUTO = False
@@ -2936,7 +2936,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_2_6_OPL", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_2_6_OPL_AUTO = True
 			Else
 				bln138_2_6_OPL_AUTO = False
@@ -2949,7 +2949,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_2_9", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_2_9_AUTO = True
 			Else
 				bln138_2_9_AUTO = False
@@ -2962,7 +2962,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_2_9_SPR", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_2_9_SPR_AUTO = True
 			Else
 				bln138_2_9_SPR_AUTO = False
@@ -2975,7 +2975,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_2_9_OPL", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_2_9_OPL_AUTO = True
 			Else
 				bln138_2_9_OPL_AUTO = False
@@ -2988,7 +2988,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_3_8", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_3_8_AUTO = True
 			Else
 				bln138_3_8_AUTO = False
@@ -3001,7 +3001,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_3_8_SPR", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_3_8_SPR_AUTO = True
 			Else
 				bln138_3_8_SPR_AUTO = False
@@ -3014,7 +3014,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_3_8_OPL", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_3_8_OPL_AUTO = True
 			Else
 				bln138_3_8_OPL_AUTO = False
@@ -3027,7 +3027,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_3_10", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_3_10_AUTO = True
 			Else
 				bln138_3_10_AUTO = False
@@ -3040,7 +3040,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_3_10_SPR", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_3_10_SPR_AUTO = True
 			Else
 				bln138_3_10_SPR_AUTO = False
@@ -3053,7 +3053,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_3_10_OPL", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_3_10_OPL_AUTO = True
 			Else
 				bln138_3_10_OPL_AUTO = False
@@ -3066,7 +3066,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_3_11", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_3_11_AUTO = True
 			Else
 				bln138_3_11_AUTO = False
@@ -3079,7 +3079,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_3_11_SPR", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_3_11_SPR_AUTO = True
 			Else
 				bln138_3_11_SPR_AUTO = False
@@ -3092,7 +3092,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_3_11_OPL", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_3_11_OPL_AUTO = True
 			Else
 				bln138_3_11_OPL_AUTO = False
@@ -3105,7 +3105,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_3_15", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_3_15_AUTO = True
 			Else
 				bln138_3_15_AUTO = False
@@ -3118,7 +3118,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_3_15_SPR", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_3_15_SPR_AUTO = True
 			Else
 				bln138_3_15_SPR_AUTO = False
@@ -3131,7 +3131,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_3_15_OPL", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_3_15_OPL_AUTO = True
 			Else
 				bln138_3_15_OPL_AUTO = False
@@ -3144,7 +3144,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_6_5_1", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_6_5_1_AUTO = True
 			Else
 				bln138_6_5_1_AUTO = False
@@ -3157,7 +3157,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_6_5_1_SPR", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_6_5_1_SPR_AUTO = True
 			Else
 				bln138_6_5_1_SPR_AUTO = False
@@ -3170,7 +3170,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_6_5_1_OPL", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_6_5_1_OPL_AUTO = True
 			Else
 				bln138_6_5_1_OPL_AUTO = False
@@ -3183,7 +3183,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_6_5_2", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_6_5_2_AUTO = True
 			Else
 				bln138_6_5_2_AUTO = False
@@ -3196,7 +3196,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_6_5_2_SPR", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_6_5_2_SPR_AUTO = True
 			Else
 				bln138_6_5_2_SPR_AUTO = False
@@ -3209,7 +3209,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_6_5_2_OPL", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_6_5_2_OPL_AUTO = True
 			Else
 				bln138_6_5_2_OPL_AUTO = False
@@ -3222,7 +3222,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_6_5_3", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_6_5_3_AUTO = True
 			Else
 				bln138_6_5_3_AUTO = False
@@ -3235,7 +3235,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_6_5_3_SPR", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_6_5_3_SPR_AUTO = True
 			Else
 				bln138_6_5_3_SPR_AUTO = False
@@ -3248,7 +3248,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_6_5_3_OPL", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_6_5_3_OPL_AUTO = True
 			Else
 				bln138_6_5_3_OPL_AUTO = False
@@ -3262,7 +3262,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_6_5_4", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_6_5_4_AUTO = True
 			Else
 				bln138_6_5_4_AUTO = False
@@ -3275,7 +3275,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_6_5_5", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_6_5_5_AUTO = True
 			Else
 				bln138_6_5_5_AUTO = False
@@ -3288,7 +3288,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_6_5_6", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_6_5_6_AUTO = True
 			Else
 				bln138_6_5_6_AUTO = False
@@ -3301,7 +3301,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_6_5_7", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_6_5_7_AUTO = True
 			Else
 				bln138_6_5_7_AUTO = False
@@ -3314,7 +3314,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_6_12_1", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_6_12_1_AUTO = True
 			Else
 				bln138_6_12_1_AUTO = False
@@ -3327,7 +3327,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_6_12_4", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_6_12_4_AUTO = True
 			Else
 				bln138_6_12_4_AUTO = False
@@ -3340,7 +3340,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_11_10", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_11_10_AUTO = True
 			Else
 				bln138_11_10_AUTO = False
@@ -3353,7 +3353,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_11_10_SPR", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_11_10_SPR_AUTO = True
 			Else
 				bln138_11_10_SPR_AUTO = False
@@ -3366,7 +3366,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_11_10_OPL", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_11_10_OPL_AUTO = True
 			Else
 				bln138_11_10_OPL_AUTO = False
@@ -3379,7 +3379,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_12_5", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_12_5_AUTO = True
 			Else
 				bln138_12_5_AUTO = False
@@ -3392,7 +3392,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_12_5_SPR", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_12_5_SPR_AUTO = True
 			Else
 				bln138_12_5_SPR_AUTO = False
@@ -3405,7 +3405,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_12_5_OPL", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_12_5_OPL_AUTO = True
 			Else
 				bln138_12_5_OPL_AUTO = False
@@ -3418,7 +3418,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_12_6", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_12_6_AUTO = True
 			Else
 				bln138_12_6_AUTO = False
@@ -3431,7 +3431,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_12_6_SPR", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_12_6_SPR_AUTO = True
 			Else
 				bln138_12_6_SPR_AUTO = False
@@ -3444,7 +3444,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_12_6_OPL", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_12_6_OPL_AUTO = True
 			Else
 				bln138_12_6_OPL_AUTO = False
@@ -3457,7 +3457,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_16_3", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_16_3_AUTO = True
 			Else
 				bln138_16_3_AUTO = False
@@ -3470,7 +3470,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_16_3_SPR", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_16_3_SPR_AUTO = True
 			Else
 				bln138_16_3_SPR_AUTO = False
@@ -3483,7 +3483,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_16_3_OPL", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_16_3_OPL_AUTO = True
 			Else
 				bln138_16_3_OPL_AUTO = False
@@ -3496,7 +3496,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_8_4", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_8_4_AUTO = True
 			Else
 				bln138_8_4_AUTO = False
@@ -3509,7 +3509,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_8_8", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_8_8_AUTO = True
 			Else
 				bln138_8_8_AUTO = False
@@ -3522,7 +3522,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_9_1_2", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_9_1_2_AUTO = True
 			Else
 				bln138_9_1_2_AUTO = False
@@ -3535,7 +3535,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_9_2_1", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_9_2_1_AUTO = True
 			Else
 				bln138_9_2_1_AUTO = False
@@ -3548,7 +3548,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_9_2_2", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_9_2_2_AUTO = True
 			Else
 				bln138_9_2_2_AUTO = False
@@ -3561,7 +3561,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_9_7", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_9_7_AUTO = True
 			Else
 				bln138_9_7_AUTO = False
@@ -3574,7 +3574,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_9_8", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_9_8_AUTO = True
 			Else
 				bln138_9_8_AUTO = False
@@ -3588,7 +3588,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_138_14_2", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln138_14_2_AUTO = True
 			Else
 				bln138_14_2_AUTO = False
@@ -3604,7 +3604,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "UP_79_1", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln79_1_AUTO = True
 			Else
 				bln79_1_AUTO = False
@@ -3619,7 +3619,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "UP_79_2", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln79_2_AUTO = True
 			Else
 				bln79_2_AUTO = False
@@ -3635,7 +3635,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "RESOL_2433_3_V", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln2433_3_V_AUTO = True
 			Else
 				bln2433_3_V_AUTO = False
@@ -3649,7 +3649,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "RESOL_2433_4_A", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln2433_4_A_AUTO = True
 			Else
 				bln2433_4_A_AUTO = False
@@ -3663,7 +3663,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "RESOL_1681_1_B", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln1681_1_B_AUTO = True
 			Else
 				bln1681_1_B_AUTO = False
@@ -3678,7 +3678,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_2_1", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_2_1_AUTO = True
 			Else
 				bln181_2_1_AUTO = False
@@ -3691,7 +3691,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_2_1_SPR", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_2_1_SPR_AUTO = True
 			Else
 				bln181_2_1_SPR_AUTO = False
@@ -3704,7 +3704,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_2_1_OPL", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_2_1_OPL_AUTO = True
 			Else
 				bln181_2_1_OPL_AUTO = False
@@ -3719,7 +3719,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_2_20", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_2_20_AUTO = True
 			Else
 				bln181_2_20_AUTO = False
@@ -3732,7 +3732,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_2_20_SPR", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_2_20_SPR_AUTO = True
 			Else
 				bln181_2_20_SPR_AUTO = False
@@ -3746,7 +3746,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_2_20_OPL", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_2_20_OPL_AUTO = True
 			Else
 				bln181_2_20_OPL_AUTO = False
@@ -3761,7 +3761,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_2_22", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_2_22_AUTO = True
 			Else
 				bln181_2_22_AUTO = False
@@ -3774,7 +3774,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_2_22_SPR", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_2_22_SPR_AUTO = True
 			Else
 				bln181_2_22_SPR_AUTO = False
@@ -3787,7 +3787,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_2_22_OPL", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_2_22_OPL_AUTO = True
 			Else
 				bln181_2_22_OPL_AUTO = False
@@ -3801,7 +3801,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_2_23", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_2_23_AUTO = True
 			Else
 				bln181_2_23_AUTO = False
@@ -3814,7 +3814,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_2_23_SPR", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_2_23_SPR_AUTO = True
 			Else
 				bln181_2_23_SPR_AUTO = False
@@ -3827,7 +3827,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_2_23_OPL", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_2_23_OPL_AUTO = True
 			Else
 				bln181_2_23_OPL_AUTO = False
@@ -3841,7 +3841,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_2_24", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_2_24_AUTO = True
 			Else
 				bln181_2_24_AUTO = False
@@ -3854,7 +3854,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_2_24_SPR", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_2_24_SPR_AUTO = True
 			Else
 				bln181_2_24_SPR_AUTO = False
@@ -3868,7 +3868,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_2_24_OPL", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_2_24_OPL_AUTO = True
 			Else
 				bln181_2_24_OPL_AUTO = False
@@ -3884,7 +3884,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_5_7_1", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_5_7_1_AUTO = True
 			Else
 				bln181_5_7_1_AUTO = False
@@ -3897,7 +3897,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_5_7_1_SPR", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_5_7_1_SPR_AUTO = True
 			Else
 				bln181_5_7_1_SPR_AUTO = False
@@ -3910,7 +3910,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_5_7_1_OPL", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_5_7_1_OPL_AUTO = True
 			Else
 				bln181_5_7_1_OPL_AUTO = False
@@ -3924,7 +3924,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_5_7_2", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_5_7_2_AUTO = True
 			Else
 				bln181_5_7_2_AUTO = False
@@ -3937,7 +3937,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_5_7_2_SPR", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_5_7_2_SPR_AUTO = True
 			Else
 				bln181_5_7_2_SPR_AUTO = False
@@ -3950,7 +3950,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_5_7_2_OPL", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_5_7_2_OPL_AUTO = True
 			Else
 				bln181_5_7_2_OPL_AUTO = False
@@ -3965,7 +3965,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_5_7_3", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_5_7_3_AUTO = True
 			Else
 				bln181_5_7_3_AUTO = False
@@ -3978,7 +3978,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_5_7_3_SPR", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_5_7_3_SPR_AUTO = True
 			Else
 				bln181_5_7_3_SPR_AUTO = False
@@ -3991,7 +3991,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_5_7_3_OPL", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_5_7_3_OPL_AUTO = True
 			Else
 				bln181_5_7_3_OPL_AUTO = False
@@ -4006,7 +4006,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_5_7_4", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_5_7_4_AUTO = True
 			Else
 				bln181_5_7_4_AUTO = False
@@ -4019,7 +4019,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_5_7_4_SPR", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_5_7_4_SPR_AUTO = True
 			Else
 				bln181_5_7_4_SPR_AUTO = False
@@ -4032,7 +4032,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_5_7_4_OPL", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_5_7_4_OPL_AUTO = True
 			Else
 				bln181_5_7_4_OPL_AUTO = False
@@ -4046,7 +4046,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_5_7_5", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_5_7_5_AUTO = True
 			Else
 				bln181_5_7_5_AUTO = False
@@ -4060,7 +4060,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_5_7_6", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_5_7_6_AUTO = True
 			Else
 				bln181_5_7_6_AUTO = False
@@ -4074,7 +4074,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_5_7_7", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_5_7_7_AUTO = True
 			Else
 				bln181_5_7_7_AUTO = False
@@ -4088,7 +4088,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_5_7_8", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_5_7_8_AUTO = True
 			Else
 				bln181_5_7_8_AUTO = False
@@ -4102,7 +4102,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_5_10", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_5_10_AUTO = True
 			Else
 				bln181_5_10_AUTO = False
@@ -4116,7 +4116,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_7_4", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_7_4_AUTO = True
 			Else
 				bln181_7_4_AUTO = False
@@ -4130,7 +4130,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_7_8", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_7_8_AUTO = True
 			Else
 				bln181_7_8_AUTO = False
@@ -4144,7 +4144,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_7_9", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_7_9_AUTO = True
 			Else
 				bln181_7_9_AUTO = False
@@ -4158,7 +4158,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_8_2_1", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_8_2_1_AUTO = True
 			Else
 				bln181_8_2_1_AUTO = False
@@ -4172,7 +4172,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_8_2_2", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_8_2_2_AUTO = True
 			Else
 				bln181_8_2_2_AUTO = False
@@ -4186,7 +4186,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_8_7", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_8_7_AUTO = True
 			Else
 				bln181_8_7_AUTO = False
@@ -4200,7 +4200,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_8_8", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_8_8_AUTO = True
 			Else
 				bln181_8_8_AUTO = False
@@ -4215,7 +4215,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_10_2_5", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_10_2_5_AUTO = True
 			Else
 				bln181_10_2_5_AUTO = False
@@ -4229,7 +4229,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_10_2_5_SPR", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_10_2_5_SPR_AUTO = True
 			Else
 				bln181_10_2_5_SPR_AUTO = False
@@ -4244,7 +4244,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_10_2_5_OPL", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_10_2_5_OPL_AUTO = True
 			Else
 				bln181_10_2_5_OPL_AUTO = False
@@ -4260,7 +4260,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_10_4", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_10_4_AUTO = True
 			Else
 				bln181_10_4_AUTO = False
@@ -4274,7 +4274,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_10_4_SPR", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_10_4_SPR_AUTO = True
 			Else
 				bln181_10_4_SPR_AUTO = False
@@ -4288,7 +4288,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_10_4_OPL", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_10_4_OPL_AUTO = True
 			Else
 				bln181_10_4_OPL_AUTO = False
@@ -4303,7 +4303,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_10_5", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_10_5_AUTO = True
 			Else
 				bln181_10_5_AUTO = False
@@ -4317,7 +4317,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_10_5_SPR", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_10_5_SPR_AUTO = True
 			Else
 				bln181_10_5_SPR_AUTO = False
@@ -4331,7 +4331,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_10_5_OPL", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_10_5_OPL_AUTO = True
 			Else
 				bln181_10_5_OPL_AUTO = False
@@ -4346,7 +4346,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_10_11", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_10_11_AUTO = True
 			Else
 				bln181_10_11_AUTO = False
@@ -4360,7 +4360,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_10_11_SPR", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_10_11_SPR_AUTO = True
 			Else
 				bln181_10_11_SPR_AUTO = False
@@ -4374,7 +4374,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_10_11_OPL", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_10_11_OPL_AUTO = True
 			Else
 				bln181_10_11_OPL_AUTO = False
@@ -4389,7 +4389,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_10_13", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_10_13_AUTO = True
 			Else
 				bln181_10_13_AUTO = False
@@ -4403,7 +4403,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_10_13_SPR", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_10_13_SPR_AUTO = True
 			Else
 				bln181_10_13_SPR_AUTO = False
@@ -4417,7 +4417,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_10_13_OPL", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_10_13_OPL_AUTO = True
 			Else
 				bln181_10_13_OPL_AUTO = False
@@ -4431,7 +4431,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_12_1", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_12_1_AUTO = True
 			Else
 				bln181_12_1_AUTO = False
@@ -4446,7 +4446,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_14_2", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_14_2_AUTO = True
 			Else
 				bln181_14_2_AUTO = False
@@ -4460,7 +4460,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_14_2_SPR", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_14_2_SPR_AUTO = True
 			Else
 				bln181_14_2_SPR_AUTO = False
@@ -4474,7 +4474,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "I_181_14_2_OPL", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				bln181_14_2_OPL_AUTO = True
 			Else
 				bln181_14_2_OPL_AUTO = False
@@ -4525,7 +4525,7 @@ Partial Module Common
 		sRet = GetPrivateIni(gAppName, "FrmLoadTuner_chkOnlyError", gBCCASSETFileName)
 		On Error GoTo 0
 		If sRet.Trim.Length > 0 Then
-			If sRet.Trim = 1 Then
+			If IsNumeric(sRet.Trim) AndAlso sRet.Trim = 1 Then
 				gblnOnlyErrorToProt = True
 			Else
 				gblnOnlyErrorToProt = False
