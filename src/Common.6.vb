@@ -190,10 +190,10 @@ Partial Module Common
 
         Dim remaind As Integer
 
-        ' Numbers from 5 to 20 always take the third form. Otherwise the last digit decides: 21
+        ' Numbers whose last two digits are 5 to 20 always take the third form. Otherwise the last digit decides: 21
         ' gives the first form, 3 gives the second, 25 gives the third. Negative numbers match no
         ' branch and return "".
-        If intNumber >= 5 And intNumber <= 20 Then
+        If intNumber Mod 100 >= 5 And intNumber Mod 100 <= 20 Then
             Return aDeclensions.GetValue(2)
         End If
 
@@ -257,13 +257,13 @@ Partial Module Common
             ' DateSerial rolls overflowing parts into the next month or year instead of failing,
             ' so the explicit month and day bounds below are what reject values like 13 or 32.
             ' Too-short or non-numeric text throws and ends as False.
-            DateSerial(Convert.ToInt32(pStr.Substring(6, 4)), _
+            Dim dChecked As Date = DateSerial(Convert.ToInt32(pStr.Substring(6, 4)), _
             Convert.ToInt32(pStr.Substring(3, 2)), _
             Convert.ToInt32(pStr.Substring(0, 2)))
 
             If (Convert.ToInt16(pStr.Substring(3, 2)) > 12 Or _
             Convert.ToInt16(pStr.Substring(3, 2)) <= 0) Or _
-            (Convert.ToInt16(pStr.Substring(0, 2)) > 31 Or _
+            (Convert.ToInt16(pStr.Substring(0, 2)) <> dChecked.Day Or _
             Convert.ToInt16(pStr.Substring(0, 2)) <= 0) Or _
             pStr.Trim.Length > 10 Then
                 Exit Function
@@ -293,11 +293,11 @@ Partial Module Common
             Convert.ToInt32(pStr.Substring(3, 2)), _
             Convert.ToInt32(pStr.Substring(6, 2)))
 
-            If (Convert.ToInt16(pStr.Substring(0, 2)) > 24 Or _
+            If (Convert.ToInt16(pStr.Substring(0, 2)) > 23 Or _
             Convert.ToInt16(pStr.Substring(0, 2)) < 0) Or _
-            (Convert.ToInt16(pStr.Substring(3, 2)) > 60 Or _
+            (Convert.ToInt16(pStr.Substring(3, 2)) > 59 Or _
             Convert.ToInt16(pStr.Substring(3, 2)) < 0) Or _
-            (Convert.ToInt16(pStr.Substring(6, 2)) > 60 Or _
+            (Convert.ToInt16(pStr.Substring(6, 2)) > 59 Or _
             Convert.ToInt16(pStr.Substring(6, 2)) < 0) Or _
             pStr.Trim.Length > 8 Then
                 Exit Function
