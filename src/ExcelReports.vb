@@ -48,8 +48,8 @@ Module ExcelReports
     End Sub
 
     Private Sub wTransfer_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs)
-        Dim ResExecute As Integer = CInt(e.Result(0))
-        Dim ResFile As String = e.Result(1).ToString
+        Dim ResExecute As Integer = If(e.Error Is Nothing, CInt(e.Result(0)), 10)
+        Dim ResFile As String = If(e.Error Is Nothing, e.Result(1).ToString, e.Error.ToString)
 
         ' "-1" arrives with success code 0 and means no rows matched the filters.
         If ResExecute = 0 Then
@@ -64,7 +64,7 @@ Module ExcelReports
         Else
             ' Ошибка выполнения
             Message.Error("Экспорт информации не выполнен.",
-                        e.Result(1).ToString,
+                        ResFile,
                         "Экспорт инфрмации в Excel")
         End If
         ' Closing frmProc ends the ShowDialog call in the Excel_* method that started this export.
@@ -365,8 +365,10 @@ Module ExcelReports
             sErr = ex.ToString
 
             If Not oExcelApp Is Nothing Then
-                oExcelApp.Workbooks(1).Save()
-                oExcelApp.Workbooks(1).Close()
+                If oExcelApp.Workbooks.Count > 0 Then
+                    oExcelApp.Workbooks(1).Save()
+                    oExcelApp.Workbooks(1).Close()
+                End If
                 oExcelApp.Quit()
                 oExcelApp.DisplayAlerts = True
                 oExcelApp = Nothing
@@ -386,7 +388,7 @@ Module ExcelReports
             ' Excel is still referenced here only if the Catch cleanup stopped before clearing it.
             ' After success or a completed Catch, this block is skipped.
             If Not oExcelApp Is Nothing Then
-                oExcelApp.Workbooks(1).Close()
+                If oExcelApp.Workbooks.Count > 0 Then oExcelApp.Workbooks(1).Close()
 
                 oExcelApp.Quit()
                 oExcelApp.DisplayAlerts = True
@@ -702,8 +704,10 @@ Module ExcelReports
             sErr = ex.ToString
 
             If Not oExcelApp Is Nothing Then
-                oExcelApp.Workbooks(1).Save()
-                oExcelApp.Workbooks(1).Close()
+                If oExcelApp.Workbooks.Count > 0 Then
+                    oExcelApp.Workbooks(1).Save()
+                    oExcelApp.Workbooks(1).Close()
+                End If
                 oExcelApp.Quit()
                 oExcelApp.DisplayAlerts = True
                 oExcelApp = Nothing
@@ -720,7 +724,7 @@ Module ExcelReports
             Return ""
         Finally
             If Not oExcelApp Is Nothing Then
-                oExcelApp.Workbooks(1).Close()
+                If oExcelApp.Workbooks.Count > 0 Then oExcelApp.Workbooks(1).Close()
 
                 oExcelApp.Quit()
                 oExcelApp.DisplayAlerts = True
@@ -797,7 +801,7 @@ Module ExcelReports
             Dim SQLexec As Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(SQLQuery)
             If SQLexec.Status = Security.ExecuteCommandStatus.OK Then
                 ' This check counts every returned row before the PR_SELECT filter. Rows that
-                ' exist but are all unselected pass it and reach the sheet code with V.Count = 0.
+                ' exist but are all unselected pass it and are caught after the filter below.
                 If SQLexec.DT.Rows.Count = 0 Then
                     ' нет данных по отбору
                     Return "-1"
@@ -813,6 +817,10 @@ Module ExcelReports
             ' below with its own filter. Both filter strings must stay identical, or the inserted
             ' row count no longer matches the data written.
             V.RowFilter = "PR_SELECT = 1"
+            If V.Count = 0 Then
+                ' нет данных по отбору
+                Return "-1"
+            End If
 
             '-------------------------------------------------------------------------------
 
@@ -904,8 +912,10 @@ Module ExcelReports
             sErr = ex.ToString
 
             If Not oExcelApp Is Nothing Then
-                oExcelApp.Workbooks(1).Save()
-                oExcelApp.Workbooks(1).Close()
+                If oExcelApp.Workbooks.Count > 0 Then
+                    oExcelApp.Workbooks(1).Save()
+                    oExcelApp.Workbooks(1).Close()
+                End If
                 oExcelApp.Quit()
                 oExcelApp.DisplayAlerts = True
                 oExcelApp = Nothing
@@ -922,7 +932,7 @@ Module ExcelReports
             Return ""
         Finally
             If Not oExcelApp Is Nothing Then
-                oExcelApp.Workbooks(1).Close()
+                If oExcelApp.Workbooks.Count > 0 Then oExcelApp.Workbooks(1).Close()
 
                 oExcelApp.Quit()
                 oExcelApp.DisplayAlerts = True
