@@ -262,6 +262,8 @@ Public Class Frm172U_ES_ARJ
                         End Try
                     End If
 
+                Else
+                    FileClose(iNumFileProtokol)
                 End If
             End If
         End If
@@ -565,10 +567,11 @@ Public Class Frm172U_ES_ARJ
             End If
         End If
         intQueryCount = 0
-        ' This count covers every listed row, selected or not, and is compared with the total row
-        ' count.
+        ' This count covers every unselected row and every signed selected row, and is compared
+        ' with the total row count.
         For Indx = 0 To (DSXml.Tables(0).Rows.Count - 1)
-            If DSXml.Tables(ts.MappingName.Trim.ToString).Rows(Indx).Item("PR_UKEP").ToString().Trim().Length > 0 Then
+            If DSXml.Tables(ts.MappingName.Trim.ToString).Rows(Indx).Item("SELECT_FLAG") = False OrElse _
+               DSXml.Tables(ts.MappingName.Trim.ToString).Rows(Indx).Item("PR_UKEP").ToString().Trim().Length > 0 Then
                 intQueryCount += 1
             End If
         Next
