@@ -968,17 +968,18 @@ Exit_SUB:
                 GoTo Exit_Sub
             End If
 
-            Dim fsMain As System.IO.FileStream = New System.IO.FileStream(sPathToKVITOK.Trim, FileMode.OpenOrCreate, FileAccess.Read)
-            Param = New Byte(fsMain.Length) {}
+            Dim fsMain As System.IO.FileStream = Nothing
             Try
-                ' Only IOException is caught here. The stream is closed in every case.
+                ' Open and read errors are caught here. The stream is closed in every case.
+                fsMain = New System.IO.FileStream(sPathToKVITOK.Trim, FileMode.OpenOrCreate, FileAccess.Read)
+                Param = New Byte(fsMain.Length - 1) {}
                 fsMain.Read(Param, 0, fsMain.Length)
-            Catch ex As IO.IOException
+            Catch ex As Exception
                 Param = Nothing
                 MsgBox("Ошибка при чтении файла с уведомлением:" + Chr(13) + Chr(10) + sPathToKVITOK.Trim + Chr(13) + Chr(10) + ex.Message + Chr(13) + Chr(10) + ex.Source.ToString, MsgBoxStyle.Exclamation, "Чтение файла с уведомлением.")
                 GoTo Exit_Sub
             Finally
-                fsMain.Close()
+                If fsMain IsNot Nothing Then fsMain.Close()
             End Try
         End If
 
@@ -1047,7 +1048,7 @@ Exit_Sub:
     Private Sub SetFormEnabled()
         'Форма разблокируется
         gbKVITOK.Enabled = True : GbContent.Enabled = True : chkSaveKvitok.Enabled = True : GbUslOtbora.Enabled = True : GbADDForce.Enabled = True
-        btnSaveKvitok.Enabled = True : btnClose.Enabled = True
+        btnSaveKvitok.Enabled = GridDocCount > 0 AndAlso Not BCCAS.Current.User.IsAUDIT : btnClose.Enabled = True
     End Sub
 
     ''' <summary>
@@ -1199,6 +1200,11 @@ Exit_Sub:
 
     Private Sub MnuColorOff_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuColorOff.Click
         Priz_Color = Not Priz_Color
+        ' The column styles keep the flag they were built with, so each gets the new one; the
+        ' list and its ticks stay as they are.
+        For Each cs As DataGridColumnStyle In ts.GridColumnStyles
+            If TypeOf cs Is ClsStyle4512U_UV Then CType(cs, ClsStyle4512U_UV).Style4512U_UV("STATUS_CHECK", GridDoc, Priz_Color)
+        Next
         GridDoc.Refresh()
     End Sub
 

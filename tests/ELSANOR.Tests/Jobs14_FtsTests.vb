@@ -669,6 +669,7 @@ Public Class Jobs14_FtsTests
         File.WriteAllText(Path.Combine(uvDir, notice), "<?xml version=""1.0"" encoding=""utf-8""?><UV><ARH>" & arj & "</ARH><REZ_ARH>принят</REZ_ARH>" &
                           "<DATE_ARH>01/03/2024</DATE_ARH><DATE_UV>04/03/2024</DATE_UV><TIME_UV>10:00:00</TIME_UV><SIZE_ARH>1024</SIZE_ARH>" &
                           "<OPER>Иванова</OPER><TEL_OPER>100</TEL_OPER></UV>", New Text.UTF8Encoding(False))
+        Dim noticeBytes = File.ReadAllBytes(Path.Combine(uvDir, notice))
         Dim main = MainWindow()
         Dim kept = Common.gPathToES172U_UVED
         Common.gPathToES172U_UVED = uvDir
@@ -685,6 +686,7 @@ Public Class Jobs14_FtsTests
         Assert.Equal("1", saved("PR_KVITOK").ToString())
         Assert.Equal(#3/4/2024#, CDate(saved("D_REPLY")).Date)
         Assert.Equal(notice, saved("REPLY_FILENAME").ToString())
+        Assert.Equal(noticeBytes, CType(saved("REPLY"), Byte()))
         ' The other archive keeps its status.
         Assert.Equal("0", Rows(db.ConnectionString(), "U172_ES_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("FILE_ID").ToString() = CStr(other))("PR_KVITOK").ToString())
         Assert.True(File.Exists(Path.Combine(uvDir, Date.Today.ToString("dd.MM.yyyy"), notice)))
