@@ -508,6 +508,10 @@ Public Class Frm172U_ES_JOURNAL
     ''' </summary>
     Private Sub MnuColorOff_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuColorOff.Click
         Priz_Color = Not Priz_Color
+        ' The column styles keep the flag they were built with, so each gets the new one.
+        For Each cs As DataGridColumnStyle In ts.GridColumnStyles
+            If TypeOf cs Is ClsStyle4512U_JOURNAL Then CType(cs, ClsStyle4512U_JOURNAL).Style4512U_JOURNAL("PR_KVITOK", GridDoc, Priz_Color)
+        Next
         GridDoc.Refresh()
     End Sub
 
@@ -572,11 +576,9 @@ Public Class Frm172U_ES_JOURNAL
             If strFULLNAME_FILE_FOR_DB.Trim.Length > 0 Then
                 ' Чтение данных из файла на диск
                 Dim MF As New IO.FileStream(strFULLNAME_FILE_FOR_DB.Trim, IO.FileMode.OpenOrCreate, IO.FileAccess.Read)
-                ' ReDim takes an upper bound, so b gets MF.Length + 1 elements and the last one
-                ' stays zero. A 100-byte file is therefore stored as 101 bytes. FillFieldsCurFile
-                ' writes back UBound(b) bytes, which drops that byte again, so the two sizes must
-                ' be changed together.
-                ReDim b(CInt(MF.Length))
+                ' ReDim takes an upper bound, so b gets exactly MF.Length elements and the file is
+                ' stored as it is. FillFieldsCurFile writes back all of b.
+                ReDim b(CInt(MF.Length) - 1)
                 Try
                     MF.Read(b, 0, CInt(MF.Length)) 'Чтение файла уведомления и запись в переменную b
                 Catch ex As IO.IOException
@@ -700,9 +702,8 @@ Public Class Frm172U_ES_JOURNAL
                 Dim b As Byte()
                 b = CType(DS.Tables(0).Rows(CurRowInDS(CInt(GridDoc(GridDoc.CurrentRowIndex, TSGrids.GetColNumberByName(ts, tsColumnsCount, "FILE_ID"))))).Item("REPLY"), Byte())
                 Dim m As Long
-                ' UBound is the element count minus one. For the 101-byte value stored by Save172U
-                ' this writes 100 bytes, the original file length.
-                m = UBound(b, 1)
+                ' The whole stored value is written back.
+                m = b.Length
 
                 ' Создание временного файла
                 FULLNAME_FILE_FROM_DB = BCCAS.SpecialDirectory.CreateTempFile(GridDoc(GridDoc.CurrentRowIndex, TSGrids.GetColNumberByName(ts, tsColumnsCount, "REPLY_FILENAME")).ToString)
@@ -1150,13 +1151,13 @@ Public Class Frm172U_ES_JOURNAL
     End Sub
 
     ''' <summary>
-    ''' The label text alone controls the show and delete buttons for the stored notice. Clearing
-    ''' the label disables both.
+    ''' The label text controls the show and delete buttons for the stored notice; audit users never
+    ''' get delete. Clearing the label disables both.
     ''' </summary>
     Private Sub LblImageInDB_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles LblImageInDB.TextChanged
         If LblImageInDB.Text.Trim.Length > 0 Then
             btnShowReplyInDB.Enabled = True
-            btnDelReplyInDB.Enabled = True
+            btnDelReplyInDB.Enabled = Not BCCAS.Current.User.IsAUDIT
         Else
             btnShowReplyInDB.Enabled = False
             btnDelReplyInDB.Enabled = False

@@ -690,6 +690,26 @@ Public Class Jobs14_FtsTests
         ' The other archive keeps its status.
         Assert.Equal("0", Rows(db.ConnectionString(), "U172_ES_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("FILE_ID").ToString() = CStr(other))("PR_KVITOK").ToString())
         Assert.True(File.Exists(Path.Combine(uvDir, Date.Today.ToString("dd.MM.yyyy"), notice)))
+        ' 14.17: an auditor moving in the journal to the archive (from the other) may open its kept notice, but not delete it.
+        Dim buttons As String = Nothing
+        main = MainWindow()
+        Try
+            AsAuditor(Sub()
+                          Using answers = New ModalAnswers().Answer(Of Frm172U_ES_JOURNAL)(
+                              Sub(f)
+                                  Dim rows = CType(GetType(Frm172U_ES_JOURNAL).GetField("DS", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), DataSet).Tables(0).Rows.Cast(Of DataRow).ToList()
+                                  For Each n In {other, id}
+                                      f.GridDoc.CurrentRowIndex = rows.FindIndex(Function(r) CInt(r("FILE_ID")) = n)
+                                  Next
+                                  buttons = f.btnShowReplyInDB.Enabled & "|" & f.btnDelReplyInDB.Enabled
+                              End Sub)
+                              Run(main, "mnu172U_ES_Journal_Click")
+                          End Using
+                      End Sub)
+        Finally
+            CloseMainWindow()
+        End Try
+        Assert.Equal("True|False", buttons)
     End Sub
 
     ' 14.2 Формирование архивных файлов (1459-П): the receipts of the folder are listed and chosen, packed by the
