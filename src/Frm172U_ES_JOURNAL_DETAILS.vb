@@ -69,6 +69,7 @@ Public Class Frm172U_ES_JOURNAL_DETAILS
         Me.btnDelReplyInDB.Enabled = False
         Me.btnShowReplyInDB.Enabled = False
         FillFieldsARJFile()
+        If Me.IsDisposed Then Return
         FillGrid(0)
 
         'Если пользователь с правами только на просмотр, то         
@@ -433,7 +434,7 @@ Public Class Frm172U_ES_JOURNAL_DETAILS
         ' With no rows this shows "0 / 0" and an empty name.
         Me.LbCount.Text = IIf(Me.GridDocCount = 0, "0", (CStr(CInt(Me.GridDoc.CurrentRowIndex) + 1)).ToString) & " / " & GridDocCount.ToString()
         'Выводим наименование Клиента Банка текущей строки грида
-        Me.LbNAMER.Text = IIf(Me.GridDocCount = 0, "", Me.GridDoc.Item(Me.GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "NAMER")).ToString.Trim)
+        Me.LbNAMER.Text = If(Me.GridDocCount = 0, "", Me.GridDoc.Item(Me.GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "NAMER")).ToString.Trim)
         FillFieldsCurEM()
     End Sub
     Private Sub FillFieldsCurEM()
@@ -498,7 +499,7 @@ Public Class Frm172U_ES_JOURNAL_DETAILS
                 Dim FileReply As Byte()     'Объявляем переменную куда считаем из таблицы U172_ES во внутр. временный файл в колонке REPLY которая соотв. ЭС в грида
 
                 FileReply = DS.Tables(0).Rows(CurRowInDS(CInt(GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "NPP_ID"))))).Item("REPLY")
-                ReplyRowsCount = UBound(FileReply)
+                ReplyRowsCount = FileReply.Length
 
                 'Имя временного файла
                 FileXML_Obyav_Name = BCCAS.SpecialDirectory.CreateTempFile(GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "REPLY_FILENAME")).ToString)
@@ -790,7 +791,7 @@ Public Class Frm172U_ES_JOURNAL_DETAILS
             If strFULLNAME_FILE_FOR_DB.Trim.Length > 0 Then
                 'Читаем файл на диске, подлежащий сохранению в базу данных
                 Dim fs As FileStream = New FileStream(strFULLNAME_FILE_FOR_DB.Trim, FileMode.OpenOrCreate, FileAccess.Read)
-                ReDim FileReplyForDb(fs.Length)
+                ReDim FileReplyForDb(fs.Length - 1)
                 Try
                     fs.Read(FileReplyForDb, 0, fs.Length)
                 Catch exp As IOException
@@ -949,12 +950,12 @@ Public Class Frm172U_ES_JOURNAL_DETAILS
         Fr4512_Leg.ShowDialog()
     End Sub
     ''' <summary>
-    ''' Only the flag changes; Refresh repaints without rebuilding the column styles.
+    ''' The flag changes and the grid is reloaded, so the column styles are rebuilt with the new value.
     ''' </summary>
     Private Sub MnuColorOff_Click(sender As Object, e As EventArgs) Handles MnuColorOff.Click
         'Смена цвета
         Priz_Color = Not Priz_Color
-        Me.GridDoc.Refresh()
+        FillGrid(CurrentNPP_ID)
 
     End Sub
     Private Sub MnuSaveStatusOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuSaveStatusOK.Click
@@ -1028,10 +1029,10 @@ Public Class Frm172U_ES_JOURNAL_DETAILS
     End Sub
     Private Sub LblImageInDB_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LblImageInDB.TextChanged
         ' The label is non-empty exactly when the current row has a stored receipt, so it drives
-        ' both buttons.
+        ' both buttons; audit users never get delete.
         If Me.LblImageInDB.Text.Trim.Length > 0 Then
             Me.btnShowReplyInDB.Enabled = True
-            Me.btnDelReplyInDB.Enabled = True
+            Me.btnDelReplyInDB.Enabled = Not BCCAS.Current.User.IsAUDIT
         Else
             Me.btnShowReplyInDB.Enabled = False
             Me.btnDelReplyInDB.Enabled = False
