@@ -325,9 +325,9 @@ Exit_Function:
             ' File names are accepted in two shapes. FBK or EBK names must pass IsFormatKVIT at a
             ' length of exactly 39. FNFO or ENFO names need only be longer than 39 characters. VB
             ' And binds tighter than Or, so IsFormatKVIT pairs only with the FBK/EBK prefix test.
-            If ((ATSFileInfo.Name.ToString.Trim.Substring(0, 3) = "FBK") Or (ATSFileInfo.Name.ToString.Trim.Substring(0, 3) = "EBK")) And _
+            If ((ATSFileInfo.Name.ToString.Trim.StartsWith("FBK", StringComparison.Ordinal)) Or (ATSFileInfo.Name.ToString.Trim.StartsWith("EBK", StringComparison.Ordinal))) And _
             IsFormatKVIT(ATSFileInfo.Name.ToString.Trim, 39) = True Or _
-            (((ATSFileInfo.Name.ToString.Trim.Substring(0, 4) = "FNFO") Or (ATSFileInfo.Name.ToString.Trim.Substring(0, 4) = "ENFO")) And _
+            (((ATSFileInfo.Name.ToString.Trim.StartsWith("FNFO", StringComparison.Ordinal)) Or (ATSFileInfo.Name.ToString.Trim.StartsWith("ENFO", StringComparison.Ordinal))) And _
              (ATSFileInfo.Name.ToString.Trim.Length > 39)) Then
 
                 ' Условие, выполняемое только для квитанций накопления
@@ -1179,7 +1179,7 @@ Exit_Function:
         chkSaveKvitok.Enabled = True
         GbUslOtbora.Enabled = True
         GbADDForce.Enabled = True
-        btnSaveKvitok.Enabled = True
+        btnSaveKvitok.Enabled = GridDocCount > 0 AndAlso Not [Current].User.IsAUDIT
         btnClose.Enabled = True
 
     End Sub ' SetFormEnabled
@@ -1391,6 +1391,10 @@ Exit_Function:
     ''' </summary>
     Private Sub MnuColorOff_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuColorOff.Click
         Priz_Color = Not Priz_Color
+        ' The column styles keep the flag they were built with, so each gets the new one.
+        For Each cs As DataGridColumnStyle In ts.GridColumnStyles
+            If TypeOf cs Is ClsStyle4512U_KVIT Then CType(cs, ClsStyle4512U_KVIT).Style4512U_KVIT("STATUS_CHECK", GridDoc, Priz_Color, "ЭС")
+        Next
         GridDoc.Refresh()
     End Sub ' MnuColorOff_Click
 
