@@ -13,6 +13,7 @@ Public Class Frm211PR
         If Current.Bank.BIK.Length = 0 Or Current.Bank.INN.Length = 0 Or Current.Bank.KPP.Length = 0 Then
             Message.Information("Для формирования ЭС в ФНС России у Банка должны быть заполнены следующие реквизиты:" & vbNewLine & "БИК, ИНН, КПП.", "Заполните через приложение ""Администратор пользователей"" недостающие реквизиты.", Me.Text)
             Me.Close()
+            Exit Sub
         End If
         TbFilePath.Text = gPathToFNS211PR
         If gPathToFNS211PR.Trim.Length > 0 AndAlso Not Directory.Exists(gPathToFNS211PR) Then
