@@ -543,6 +543,10 @@ Public Class Frm211PR_ARJ
                 Else
                     LbToolBar.Text = CurrentToolBarText
                     Cursor.Current = Cursors.Default
+                    Try
+                        IO.File.Delete(sFullPathToArj)
+                    Catch ex As Exception
+                    End Try
                     Return False
                 End If
             End If
