@@ -333,7 +333,7 @@ Partial Public Class Frm321P
 
     Private Sub GridDoc_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridNotSend.CurrentCellChanged
         LbCountNotSend.Text = IIf(CountNotSend = 0, "0", (FGridNotSend.CurrentRowIndex + 1).ToString) & " / " & CountNotSend.ToString()
-        lbNamerNotSend.Text = IIf(CountNotSend = 0, "", _
+        lbNamerNotSend.Text = If(CountNotSend = 0, "", _
                           FGridNotSend.Item(FGridNotSend.CurrentRowIndex, _
                                             CInt(GetColNumberByName(FTS_NOTSEND, _
                                                                     FTS_NOTSENDColumnsCount, _
@@ -525,6 +525,8 @@ Partial Public Class Frm321P
     End Sub
 
     Private Sub btnSelect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRefreshFilter.Click
+        If Not CheckUslOtbora() Then Exit Sub
+
         GbDbfFile.Enabled = False
         GbUslOtbora.Enabled = False
         btnSelectAll.Enabled = False
@@ -533,8 +535,6 @@ Partial Public Class Frm321P
         btnToExcel.Enabled = False
         btnEdit.Enabled = False
         btnDel.Enabled = False
-
-        CheckUslOtbora()
 
         Select Case TabOperations.SelectedTab.Name.Trim.ToUpper
             Case TabNotSend.Name.ToUpper
