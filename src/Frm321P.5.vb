@@ -448,9 +448,9 @@ Partial Public Class Frm321P
 
     Private Sub GridDocSend_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridSend.CurrentCellChanged
         LbCountSend.Text = IIf((CountSend = 0), "0", (FGridSend.CurrentRowIndex + 1).ToString) & " / " & CountSend.ToString
-        lbNamerSend.Text = IIf((CountSend = 0), "", FGridSend.Item(FGridSend.CurrentRowIndex, GetColNumberByName(FTS_SEND, FTS_SENDColumnsCount, "NAMER")).ToString().Trim())
+        lbNamerSend.Text = If((CountSend = 0), "", FGridSend.Item(FGridSend.CurrentRowIndex, GetColNumberByName(FTS_SEND, FTS_SENDColumnsCount, "NAMER")).ToString().Trim())
         If (GridSend.CurrentRowIndex >= 0) Then
-            If (Not IsDBNull(GridSend.Item(GridSend.CurrentRowIndex, GetColNumberByName(FTS_SEND, FTS_SENDColumnsCount, "DBFFILENAME"))) AndAlso GridSend.Item(GridSend.CurrentRowIndex, GetColNumberByName(FTS_SEND, FTS_SENDColumnsCount, "DBFFILENAME")).ToString().Trim().Substring(5, 1) <> "1") Then
+            If (Not IsDBNull(GridSend.Item(GridSend.CurrentRowIndex, GetColNumberByName(FTS_SEND, FTS_SENDColumnsCount, "DBFFILENAME"))) AndAlso GridSend.Item(GridSend.CurrentRowIndex, GetColNumberByName(FTS_SEND, FTS_SENDColumnsCount, "DBFFILENAME")).ToString().Trim().Length > 5 AndAlso GridSend.Item(GridSend.CurrentRowIndex, GetColNumberByName(FTS_SEND, FTS_SENDColumnsCount, "DBFFILENAME")).ToString().Trim().Substring(5, 1) <> "1") Then
                 btnPerenos.Enabled = True
                 lbText.Text = ""
             Else
