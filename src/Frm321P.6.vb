@@ -190,7 +190,8 @@ Partial Public Class Frm321P
         End If
 
         If Me.GridSend.CurrentRowIndex >= 0 Then
-            If Not IsDBNull(Me.GridSend(Me.GridSend.CurrentRowIndex, TSGrids.GetColNumberByName(Frm321P.FTS_SEND, Frm321P.FTS_SENDColumnsCount, "DBFFILENAME"))) And _
+            If Not IsDBNull(Me.GridSend(Me.GridSend.CurrentRowIndex, TSGrids.GetColNumberByName(Frm321P.FTS_SEND, Frm321P.FTS_SENDColumnsCount, "DBFFILENAME"))) AndAlso _
+                Me.GridSend(Me.GridSend.CurrentRowIndex, TSGrids.GetColNumberByName(Frm321P.FTS_SEND, Frm321P.FTS_SENDColumnsCount, "DBFFILENAME")).ToString.Trim.Length > 5 AndAlso _
                 Me.GridSend(Me.GridSend.CurrentRowIndex, TSGrids.GetColNumberByName(Frm321P.FTS_SEND, Frm321P.FTS_SENDColumnsCount, "DBFFILENAME")).ToString.Trim.Substring(5, 1) <> "1" Then
                 Me.btnPerenos.Enabled = True
                 Me.lbText.Text = ""
