@@ -113,7 +113,7 @@ Partial Public Class Frm321P
 
     Private Sub GridMonitor_CurrentCellChanged(sender As Object, e As EventArgs) Handles GridMonitor.CurrentCellChanged
         LbCountMonitor.Text = IIf(CountMonitor = 0, "0", (GridMonitor.CurrentRowIndex + 1).ToString) & " / " & CountMonitor.ToString
-        LbNamerMonitor.Text = IIf(CountMonitor = 0, "", FGridMonitor(FGridMonitor.CurrentRowIndex, GetColNumberByName(FTS_MONITOR, FTS_MONITORColumnsCount, "NAMER")).ToString.Trim)
+        LbNamerMonitor.Text = If(CountMonitor = 0, "", FGridMonitor(FGridMonitor.CurrentRowIndex, GetColNumberByName(FTS_MONITOR, FTS_MONITORColumnsCount, "NAMER")).ToString.Trim)
     End Sub
 
     Private Sub GridMonitor_Paint(sender As Object, e As PaintEventArgs) Handles GridMonitor.Paint
