@@ -417,7 +417,7 @@ Partial Public Class Frm321P
         Catch ex As Exception
             MsgError("Ошибка при записи в файл протокола." & Chr(13) & Chr(10) & ex.ToString, Me.Text)
             gConString.Close()
-            CheckLengthFields = True
+            CheckLengthFields = False
 
         Finally
             FileClose(numfile)
@@ -490,6 +490,7 @@ Partial Public Class Frm321P
 
         If GridSend.CurrentRowIndex >= 0 Then
             If Not IsDBNull(GridSend.Item(GridSend.CurrentRowIndex, GetColNumberByName(FTS_SEND, FTS_SENDColumnsCount, "DBFFILENAME"))) AndAlso _
+               GridSend.Item(GridSend.CurrentRowIndex, GetColNumberByName(FTS_SEND, FTS_SENDColumnsCount, "DBFFILENAME")).ToString.Trim.Length > 5 AndAlso _
                GridSend.Item(GridSend.CurrentRowIndex, GetColNumberByName(FTS_SEND, FTS_SENDColumnsCount, "DBFFILENAME")).ToString.Trim.Substring(5, 1) <> "1" Then
                 btnPerenos.Enabled = True
                 lbText.Text = ""
