@@ -270,7 +270,7 @@ Partial Public Class Frm321P_ADD
         Dim VO As String
         VO = cmbVO.Text.Trim
         If cmbVO.Items.IndexOf(VO) >= 0 Then
-            ToolTipVIDOP.SetToolTip(cmbVO, CStr(cmbVO.Items.Item(cmbVO.SelectedIndex)))
+            ToolTipVIDOP.SetToolTip(cmbVO, CStr(cmbVO.Items.Item(cmbVO.Items.IndexOf(VO))))
         Else
             ToolTipVIDOP.SetToolTip(cmbVO, "")
         End If
