@@ -244,9 +244,12 @@ Partial Public Class Frm321P_ADD
                 ' names with a Case get a style, in the order the procedure returns them, and
                 ' hidden zero-width styles still count. If the columns come in the Case order, 2
                 ' is DIRECTION, 3 KODOP, 4 VALP, 5 SUMP, 9 D_REFER, 12 PARTNER_ID and 13
-                ' IN_PART_BANK_ID. A null D_REFER makes the Date cast throw, and the Catch then
-                ' leaves the remaining fields unfilled.
-                tbDATA.Text = Format(CType(GridDoc(GridDoc.CurrentRowIndex, 9), Date), "dd.MM.yyyy")
+                ' IN_PART_BANK_ID. A null D_REFER leaves the date field empty.
+                If IsDBNull(GridDoc(GridDoc.CurrentRowIndex, 9)) Then
+                    tbDATA.Text = ""
+                Else
+                    tbDATA.Text = Format(CType(GridDoc(GridDoc.CurrentRowIndex, 9), Date), "dd.MM.yyyy")
+                End If
                 tbDATE_DEF_OPER.Text = ""
 
                 ' FindString matches the first item that starts with the text, ignoring case.
