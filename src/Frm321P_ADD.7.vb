@@ -21,7 +21,7 @@ Partial Public Class Frm321P_ADD
             ' FindString selects the first item that starts with the grid value, or -1 if none
             ' does. The currency below uses an exact match instead.
             cmbDIRECTION.SelectedIndex = cmbDIRECTION.FindString(GridDoc(GridDoc.CurrentRowIndex, 2).ToString)
-            tbDATA.Text = Format(CDate(GridDoc(GridDoc.CurrentRowIndex, 9)), "dd.MM.yyyy")
+            If Not IsDBNull(GridDoc(GridDoc.CurrentRowIndex, 9)) Then tbDATA.Text = Format(CDate(GridDoc(GridDoc.CurrentRowIndex, 9)), "dd.MM.yyyy")
             cmbKVALW.SelectedIndex = cmbKVALW.FindStringExact(GridDoc(GridDoc.CurrentRowIndex, 4).ToString)
             tbSUM.Text = GridDoc(GridDoc.CurrentRowIndex, 5)
             ' 643 is the ISO 4217 code for the ruble. Only then is the ruble amount equal to the
@@ -45,9 +45,13 @@ Partial Public Class Frm321P_ADD
                 ' The partner must be selected before the bank. Selecting a partner reloads the
                 ' bank list, and the bank ID is searched in that list.
                 ChangeIn_Part(GridDoc(GridDoc.CurrentRowIndex, 12))
+            Else
+                cmbListInPartner.SelectedIndex = -1
             End If
             If Not IsDBNull(GridDoc(GridDoc.CurrentRowIndex, 13)) Then
                 ChangeIn_Part_Bank(GridDoc(GridDoc.CurrentRowIndex, 13))
+            Else
+                cmbIN_PART_BANKS.SelectedIndex = -1
             End If
         Else
             If cmbDocument.Text.Trim.ToUpper = "СПРАВКА О ВАЛЮТНЫХ ОПЕРАЦИЯХ" Then
@@ -130,7 +134,7 @@ Partial Public Class Frm321P_ADD
         ' The tooltip shows the item only when the typed text matches an existing item. Otherwise
         ' it is blank.
         If cmbVP_0.Items.IndexOf(strRowToolTip) >= 0 Then
-            ToolTipVIDOP.SetToolTip(cmbVP_0, CStr(cmbVP_0.Items(cmbVP_0.SelectedIndex)))
+            ToolTipVIDOP.SetToolTip(cmbVP_0, CStr(cmbVP_0.Items(cmbVP_0.Items.IndexOf(strRowToolTip))))
         Else : ToolTipVIDOP.SetToolTip(cmbVP_0, "")
         End If
     End Sub
@@ -181,6 +185,7 @@ Partial Public Class Frm321P_ADD
         DOP_V.Text = tbDOP_V.Text
         FrmAddDOP_V.ShowDialog()
         tbDOP_V.Text = DOP_V.Text
+        FrmAddDOP_V.Dispose()
     End Sub
 
     Private Sub tbDOP_V_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbDOP_V.TextChanged
