@@ -11,7 +11,7 @@ Partial Public Class Frm402
     ''' <summary>
     ''' Runs the F402 check procedures for each bank marked in grdBANKS for the period sYear/sMonth
     ''' and writes every returned payment to F402WARN.TXT in gPathProtokol. Returns True if at least
-    ''' one check returned a row for any marked bank. Which checks run depends on the period.
+    ''' one check returned a row for any marked bank, or if a check failed. Which checks run depends on the period.
     ''' </summary>
     Private Function ErrorForEdit() As Boolean
         Dim ds As New DataSet
@@ -44,8 +44,8 @@ Partial Public Class Frm402
         Print(f, sPath & "F402WARN.TXT" & vbCrLf)
         Print(f, "Протокол формирования отчёта 0409402")
         ' Only the bank loop is guarded. An exception in any check stops all remaining checks and
-        ' banks. The file is still closed, and Notepad still opens if an earlier check had already
-        ' set the result, so the protocol and the return value then cover only the checks
+        ' banks. The file is still closed, the result is set to True and Notepad opens, so the
+        ' protocol then covers only the checks
         ' completed before the failure. A failure to open the file is not caught here and reaches
         ' the caller.
         Try
@@ -578,8 +578,9 @@ Partial Public Class Frm402
             Next iBANK_ID
         Catch ex As Exception
             ' ex.ToString shows the exception type, message and stack trace. The function then
-            ' returns whatever result had been reached before the failure.
+            ' returns True, since not every check was completed.
             MsgBox("Ошибка при контроле информации." & vbNewLine & ex.ToString())
+            ErrorForEdit = True
         Finally
             ' Fill opens gConString itself when it is closed and closes it again afterwards, but
             ' leaves it open if it was already open on entry. Closing it here leaves the shared
