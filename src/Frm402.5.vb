@@ -450,6 +450,7 @@ Partial Public Class Frm402
         f.ShowDialog()
         ' An empty result from FrmMonth means no date was picked, so the old text stays.
         tbDATA.Text = IIf(f.sDate.Trim.Length > 0, f.sDate.Trim, tbDATA.Text)
+        f.Dispose()
     End Sub
 
     ''' <summary>
