@@ -220,6 +220,7 @@ Public Class Frm402DetailsCalc
                        "подробностей расчета отчета по форме №0409402.", MsgBoxStyle.Exclamation, Text)
                 cmbBank.Focus()
 
+                RptDoc.Dispose()
                 Exit Sub
             End If
 
@@ -283,6 +284,8 @@ Public Class Frm402DetailsCalc
                                "01." & sMonth & "." & sYear)
 
             Exit Sub
+        Else
+            RptDoc.Dispose()
         End If
 
 
