@@ -208,6 +208,7 @@ Partial Public Class Frm402_KLIKO
             Next
 
         Catch ex As Exception
+            F402_CHECK_FILL_NOT_NULL_FIELDS = False
             MsgBox("Ошибка при контроле информации. Выполнение хранимой процедуры F402_CHECK_FILL_NOT_NULL_FIELDS." & Chr(13) & Chr(10) & ex.ToString)
             gConString.Close()
             Exit Function
