@@ -326,9 +326,10 @@ Partial Public Class Frm402_KLIKO
 
             End If
 
-            ' The export below runs whatever FillF402 returns. Only the final message and the
+            ' The export below runs only when FillF402 returns True. Only the final message and the
             ' Excel step require both results to be True.
             myBoolFillF402 = FillF402(sYear, sMonth)
+            If myBoolFillF402 = False Then Exit Sub
 
             ' 2010.10.25
             If FormatDateForEqual("01." & sMonth & "." & sYear) < FormatDateForEqual("01.10.2008") Then
@@ -402,7 +403,7 @@ Partial Public Class Frm402_KLIKO
             cmdDB.Connection.Open()
 
             myRC = -999
-            myRC = cmdDB.ExecuteScalar
+            myRC = If(cmdDB.ExecuteScalar, -999)
             ' Only the listed codes count as failures. Any other value returned by the procedure
             ' is treated as success.
             Select Case myRC
@@ -424,6 +425,7 @@ Partial Public Class Frm402_KLIKO
 
         Finally
             StatusBarPanel1.Text = ""
+            If Not FillF402 Then cmdDB.Connection.Close()
         End Try
         ' When the delete succeeds, the connection is still open. The per-bank loop below reuses
         ' it, and the Finally block there closes it.
@@ -452,7 +454,7 @@ Partial Public Class Frm402_KLIKO
                     cmdDB.CommandTimeout = gCommandTimeout
 
                     myRC = -999
-                    myRC = cmdDB.ExecuteScalar
+                    myRC = If(cmdDB.ExecuteScalar, -999)
                     Select Case myRC
                         Case -999
                             MsgError("Процедура F402_CALC не вернула код возврата.", Me.Text)
