@@ -492,10 +492,10 @@ Public Class Frm402_PTK_PCD
         End If
 
 
-        ' The calculation result is kept apart from the export result. The export runs even when
-        ' the calculation returned False, and the final message appears only when both succeed.
-        ' Each failing step has already shown its own error.
+        ' The export runs only when the calculation returned True, and the final message appears
+        ' only when both succeed. Each failing step has already shown its own error.
         lngRet0409707 = FillF402(sYear, sMonth)
+        If Not lngRet0409707 Then Exit Sub
         lngRet = ExportToPTKPCD()
 
 
@@ -557,11 +557,11 @@ Public Class Frm402_PTK_PCD
                 .Parameters.AddWithValue("@MONTH", myMonth.Trim)
                 .CommandTimeout = gCommandTimeout
                 ' The connection opened here stays open for the per-bank loop below. It is closed
-                ' in the second Finally block. If the delete fails, the first Catch closes it.
+                ' in the second Finally block. If the delete fails, the first Finally block closes it.
                 .Connection.Open()
 
                 lngRet = -999
-                lngRet = .ExecuteScalar()
+                lngRet = If(.ExecuteScalar(), -999)
                 ' Return codes 10 and 20 count as failures. Any other returned value lets the
                 ' calculation go ahead.
                 Select Case lngRet
@@ -588,6 +588,7 @@ Public Class Frm402_PTK_PCD
             Exit Function
         Finally
             StatusBarPanel1.Text = ""
+            If Not FillF402 Then SQLC.Connection.Close()
         End Try
 
         Try
@@ -604,7 +605,7 @@ Public Class Frm402_PTK_PCD
 
                         .CommandTimeout = gCommandTimeout
                         lngRet = -999
-                        lngRet = .ExecuteScalar()
+                        lngRet = If(.ExecuteScalar(), -999)
                         ' Codes 10, 15, 20 and 25 each abort the calculation with their own
                         ' message. Any other value moves on to the next marked bank.
                         Select Case lngRet
@@ -713,7 +714,7 @@ Public Class Frm402_PTK_PCD
                     '1.  Запись итоговой суммы
                     '
                     Dim lngRet As Integer = -999
-                    lngRet = SQLC.ExecuteScalar()
+                    lngRet = If(SQLC.ExecuteScalar(), -999)
                     ' Codes 10 and 40 abort the export. Any other value moves on to reading the
                     ' prepared rows.
                     Select Case lngRet
@@ -1020,6 +1021,7 @@ Public Class Frm402_PTK_PCD
         Catch ex As Exception
             MsgBox("Ошибка при контроле информации. Выполнение хранимой процедуры F402_CHECK_FILL_NOT_NULL_FIELDS." & vbNewLine & ex.ToString)
             gConString.Close()
+            lngRet = False
         End Try
 
         Return lngRet
@@ -2008,6 +2010,7 @@ Public Class Frm402_PTK_PCD
         ' An empty result from the picker, for example when it is closed without a choice, keeps
         ' the date already entered.
         tbDATA.Text = CStr(IIf(FrmMonth_.sDate.Trim.Length > 0, FrmMonth_.sDate.Trim, tbDATA.Text))
+        FrmMonth_.Dispose()
         Exit Sub
     End Sub
 
