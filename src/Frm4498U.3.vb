@@ -150,7 +150,7 @@ Partial Public Class Frm4498U
 					  Me.Text)
 			Else
 				DefButtons()
-				cmbMonth.Focus()
+				cmbMonth.Select()
 			End If
 
 		End With
@@ -243,7 +243,7 @@ Partial Public Class Frm4498U
 
 		' Rows are matched by the composite key RESIDENT_ID, VIOLATION_ID and VIOLATION_NPP. With
 		' no resident ID, no key is passed.
-		GridVIOL.UpdateDataSource(dt, RowSelect.Current, If(resID Is Nothing, Nothing, New PrimaryKey From {
+		GridVIOL.UpdateDataSource(dt, type, If(resID Is Nothing, Nothing, New PrimaryKey From {
 			{"RESIDENT_ID", resID},
 			{"VIOLATION_ID", violID},
 			{"VIOLATION_NPP", nppID}
