@@ -302,6 +302,7 @@ Partial Public Class Frm4498U
         Dim DialogAnswer As DialogResult
         Dim FrmAD As New FrmQuestion With {.Owner = Me}
         DialogAnswer = FrmAD.ShowDialog()
+        FrmAD.Dispose()
 
         Dim DECADE As Integer = cmbDecade.SelectedIndex + 1
 
@@ -309,6 +310,7 @@ Partial Public Class Frm4498U
         If DialogAnswer <> DialogResult.Cancel Then
             Dim frmDIA As New Frm4498U_ADD(GridVIOL, DECADE, cmbResidents.Text, False)
             frmDIA.ShowDialog()
+            frmDIA.Dispose()
         End If
 
     End Sub
@@ -337,6 +339,7 @@ Partial Public Class Frm4498U
         End If
 
         frmDIA.ShowDialog()
+        frmDIA.Dispose()
     End Sub
 
     Private Sub DefButtons()
