@@ -204,8 +204,9 @@ Partial Public Class Frm4498U
 	Private Sub btnRun_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRun.Click
 		' The dialog receives the zero-based combo indexes, not the year text or the month number.
 		' It is modal, so this form waits until the dialog closes.
-		Dim OpenEditingForm = New Frm4498U_ES(CShort(cmbYear.SelectedIndex), CShort(cmbMonth.SelectedIndex), CShort(cmbDecade.SelectedIndex))
-		OpenEditingForm.ShowDialog()
+		Using OpenEditingForm = New Frm4498U_ES(CShort(cmbYear.SelectedIndex), CShort(cmbMonth.SelectedIndex), CShort(cmbDecade.SelectedIndex))
+			OpenEditingForm.ShowDialog()
+		End Using
 	End Sub
 
 	Private Sub Frm4498U_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
