@@ -25,7 +25,7 @@ Partial Public Class Frm4498U
 
         ' Key of the selected row. It is used only to leave the selected row itself out of the
         ' matches.
-        s = Row.Cells("RESIDENT_ID").FormattedValue.ToString & Row.Cells("VIOLATION_ID").FormattedValue.ToString & Row.Cells("VIOLATION_NPP").FormattedValue.ToString
+        s = Row.Cells("RESIDENT_ID").FormattedValue.ToString & "|" & Row.Cells("VIOLATION_ID").FormattedValue.ToString & "|" & Row.Cells("VIOLATION_NPP").FormattedValue.ToString
 
         pr_userAdd = Row.Cells("PR_USER_ADD").FormattedValue.ToString.Trim.ToUpper
         n_accept_akt = Row.Cells("N_ACCEPT_AKT").FormattedValue.ToString.Trim.ToUpper
@@ -39,7 +39,7 @@ Partial Public Class Frm4498U
 
         For n = 0 To Count - 1
             With GridVIOL.Rows(n)
-                s1 = .Cells("RESIDENT_ID").FormattedValue.ToString & .Cells("VIOLATION_ID").FormattedValue.ToString & .Cells("VIOLATION_NPP").FormattedValue.ToString
+                s1 = .Cells("RESIDENT_ID").FormattedValue.ToString & "|" & .Cells("VIOLATION_ID").FormattedValue.ToString & "|" & .Cells("VIOLATION_NPP").FormattedValue.ToString
                 ' A grid row whose matching columns hold any DBNull is skipped and never counts as
                 ' a match. VB's And evaluates every operand here.
                 If Not IsDBNull(.Cells("PR_USER_ADD").Value) And _
@@ -104,8 +104,8 @@ Partial Public Class Frm4498U
         Dim s2 As String = IIf(Len(CStr(cmbMonth.SelectedIndex + 1)) < 2, "0" & CStr(cmbMonth.SelectedIndex + 1), CStr(cmbMonth.SelectedIndex + 1))
         yearOper = cmbYear.Text.Trim
 
-        s = Row.Cells("RESIDENT_ID").FormattedValue.ToString & _
-            Row.Cells("VIOLATION_ID").FormattedValue.ToString & _
+        s = Row.Cells("RESIDENT_ID").FormattedValue.ToString & "|" & _
+            Row.Cells("VIOLATION_ID").FormattedValue.ToString & "|" & _
             Row.Cells("VIOLATION_NPP").FormattedValue.ToString
 
         pr_userAdd = Row.Cells("PR_USER_ADD").FormattedValue.ToString.Trim.ToUpper
@@ -118,7 +118,7 @@ Partial Public Class Frm4498U
 
         For n = 0 To Count - 1
             With GridVIOL.Rows(n)
-                s1 = .Cells("RESIDENT_ID").FormattedValue.ToString & .Cells("VIOLATION_ID").FormattedValue.ToString & .Cells("VIOLATION_NPP").FormattedValue.ToString
+                s1 = .Cells("RESIDENT_ID").FormattedValue.ToString & "|" & .Cells("VIOLATION_ID").FormattedValue.ToString & "|" & .Cells("VIOLATION_NPP").FormattedValue.ToString
                 If Not IsDBNull(.Cells("PR_USER_ADD").Value) And _
                    Not IsDBNull(.Cells("N_ACCEPT_AKT").Value) And _
                    Not IsDBNull(.Cells("N_PUNKT").Value) And _
@@ -178,7 +178,7 @@ Partial Public Class Frm4498U
         Dim s1 As String = ""
 
         '--- Формирование ключа
-        s = Row.Cells("RESIDENT_ID").FormattedValue.ToString & Row.Cells("VIOLATION_ID").FormattedValue.ToString & Row.Cells("VIOLATION_NPP").FormattedValue.ToString
+        s = Row.Cells("RESIDENT_ID").FormattedValue.ToString & "|" & Row.Cells("VIOLATION_ID").FormattedValue.ToString & "|" & Row.Cells("VIOLATION_NPP").FormattedValue.ToString
 
         '--- Заполняем переменные критериев отбора нарушений 
         pr_userAdd = Row.Cells("PR_USER_ADD").FormattedValue.ToString.Trim.ToUpper
@@ -203,7 +203,7 @@ Partial Public Class Frm4498U
         For n = 0 To Count - 1
             With GridVIOL.Rows(n)
 
-                s1 = .Cells("RESIDENT_ID").FormattedValue.ToString & .Cells("VIOLATION_ID").FormattedValue.ToString & .Cells("VIOLATION_NPP").FormattedValue.ToString
+                s1 = .Cells("RESIDENT_ID").FormattedValue.ToString & "|" & .Cells("VIOLATION_ID").FormattedValue.ToString & "|" & .Cells("VIOLATION_NPP").FormattedValue.ToString
 
                 If Not IsDBNull(.Cells("PR_USER_ADD").Value) And _
                    Not IsDBNull(.Cells("N_ACCEPT_AKT").Value) And _
@@ -255,8 +255,8 @@ Partial Public Class Frm4498U
         n = 0
 
         '--- Формирование ключа
-        s = Row.Cells("RESIDENT_ID").FormattedValue.ToString & _
-            Row.Cells("VIOLATION_ID").FormattedValue.ToString & _
+        s = Row.Cells("RESIDENT_ID").FormattedValue.ToString & "|" & _
+            Row.Cells("VIOLATION_ID").FormattedValue.ToString & "|" & _
             Row.Cells("VIOLATION_NPP").FormattedValue.ToString
 
         '--- Заполняем переменные критериев отбора нарушений 
@@ -266,12 +266,12 @@ Partial Public Class Frm4498U
         iResident_id = Convert.ToInt64(Row.Cells("RESIDENT_ID").FormattedValue)
         iSPR_PS_ID = Convert.ToInt64(Row.Cells("SPR_PS_ID").FormattedValue)
         kod_val = Row.Cells("KOD_VAL").FormattedValue.ToString.Trim.ToUpper
-        dateViol = Row.Cells("DATE_VIOLATION").FormattedValue.ToString
+        dateViol = Row.Cells("DATE_VIOLATION").FormattedValue.ToString.Trim
 
         For n = 0 To Count - 1
             With GridVIOL.Rows(n)
 
-                s1 = .Cells("RESIDENT_ID").FormattedValue.ToString & .Cells("VIOLATION_ID").FormattedValue.ToString & .Cells("VIOLATION_NPP").FormattedValue.ToString
+                s1 = .Cells("RESIDENT_ID").FormattedValue.ToString & "|" & .Cells("VIOLATION_ID").FormattedValue.ToString & "|" & .Cells("VIOLATION_NPP").FormattedValue.ToString
 
                 If Not IsDBNull(.Cells("PR_USER_ADD").Value) And _
                    Not IsDBNull(.Cells("N_ACCEPT_AKT").Value) And _
@@ -314,6 +314,7 @@ Partial Public Class Frm4498U
                             da.SelectCommand.Parameters.AddWithValue("@VIOLATION_NPP", .Cells("VIOLATION_NPP").FormattedValue.ToString)
 
                             da.SelectCommand.CommandTimeout = gCommandTimeout
+                            ds.Clear()
                             da.Fill(ds)
                             ' The procedure must return a result set whose first row has an RC
                             ' column. With no rows, the indexing throws and the Catch block
