@@ -128,6 +128,8 @@ Partial Public Class Frm4498U
             Else
                 FrmReportViewer.Print_VBK_V_II_DETAILS(Convert.ToInt64(GridVIOL.CurrentRow.Cells("RESIDENT_ID").FormattedValue), Convert.ToInt64(GridVIOL.CurrentRow.Cells("SPR_PS_ID").FormattedValue), Convert.ToInt64(GridVIOL.CurrentRow.Cells("PS_IV_II_ID").FormattedValue))
             End If
+        Else
+            FRV.Dispose()
         End If
     End Sub
 
@@ -312,11 +314,11 @@ Partial Public Class Frm4498U
         ' With no rows there is no current row to read, so nothing is opened.
         If Count = 0 Then Exit Sub
 
-        Dim intPS_IV_I_ID As Int16 = 0
+        Dim intPS_IV_I_ID As Int64 = 0
         ' A DBNull ID is passed as 0, so the delete form receives 0 for a missing PS_IV_I or
         ' PS_IV_II record.
         If Not IsDBNull(GridVIOL.CurrentRow.Cells("PS_IV_I_ID").Value) Then intPS_IV_I_ID = Convert.ToInt64(GridVIOL.CurrentRow.Cells("PS_IV_I_ID").FormattedValue)
-        Dim intPS_IV_II_ID As Int16 = 0
+        Dim intPS_IV_II_ID As Int64 = 0
         If Not IsDBNull(GridVIOL.CurrentRow.Cells("PS_IV_II_ID").Value) Then intPS_IV_II_ID = Convert.ToInt64(GridVIOL.CurrentRow.Cells("PS_IV_II_ID").FormattedValue)
         Using Frm173FZdelete As New Frm4498U_VBK_173FZ_DELETE(
             Convert.ToInt64(GridVIOL.CurrentRow.Cells("RESIDENT_ID").FormattedValue),
@@ -333,10 +335,10 @@ Partial Public Class Frm4498U
     'Copy/Move черновые данные в следующий месяц
     Private Sub CopyMoveToNextMonth(ByVal Action As Int16, ByVal CurAllItem As Int16)
 
-        Dim FormCopyMoveNextMonth As New FrmMoveViolations(GridVIOL, GridVIOL.CurrentRow, CurAllItem)
         ' Audit users can neither copy nor move. The same check stops the action when there is no
         ' current row.
         If GridVIOL.CurrentRow Is Nothing Or Current.User.IsAUDIT = True Then Exit Sub
+        Dim FormCopyMoveNextMonth As New FrmMoveViolations(GridVIOL, GridVIOL.CurrentRow, CurAllItem)
 
         ' Action 0 copies and 1 moves; the form gets "COPY" or "MOVE" as its Action string.
         If Action = 0 Then
@@ -350,6 +352,7 @@ Partial Public Class Frm4498U
         End If
 
         FormCopyMoveNextMonth.ShowDialog()
+        FormCopyMoveNextMonth.Dispose()
 
     End Sub
 
