@@ -173,6 +173,7 @@ Partial Public Class Frm4498U_ADD
             If FormatDateForEqual(tbDATE_VIOLATION.Text.Trim) < FormatDateForEqual(Trim(tbD_ACCEPT_AKT.Text)) Then
                 Beep()
                 MsgBox("Дата нарушения не может быть раньше даты нормативного правового акта.", MsgBoxStyle.Exclamation, Text)
+                tab4498U_D.SelectedTab = tabVIOLATION
                 tbDATE_VIOLATION.Focus()
                 Check = False
                 Exit Function
@@ -279,6 +280,7 @@ Partial Public Class Frm4498U_ADD
             tbN_PUNKT.Text = ""
             VIOLATION_TYPE = ""
         End If
+        frm.Dispose()
 
     End Sub
 
@@ -627,6 +629,7 @@ Partial Public Class Frm4498U_ADD
         frm.ShowDialog()
 
         tbDATE_VIOLATION.Text = IIf(frm.sDate.Trim.Length > 0, frm.sDate.Trim, tbDATE_VIOLATION.Text)
+        frm.Dispose()
 
     End Sub
 End Class
