@@ -22,6 +22,7 @@ Partial Public Class Frm4498U_ADD
         f.ShowDialog()
 
         tbDATE_DEF_VIOLATION.Text = IIf(f.sDate.Trim.Length > 0, f.sDate.Trim, tbDATE_DEF_VIOLATION.Text)
+        f.Dispose()
 
     End Sub
 
@@ -36,6 +37,7 @@ Partial Public Class Frm4498U_ADD
         f.ShowDialog()
 
         tbD_KONTR.Text = IIf(f.sDate.Trim.Length > 0, f.sDate.Trim, tbD_KONTR.Text)
+        f.Dispose()
 
     End Sub
 
@@ -237,9 +239,11 @@ Partial Public Class Frm4498U_ADD
 
         End If
 
-        ' Unlike the other grids, this does not call ChangeValueFieldsFromPS, so the passport date
-        ' and contract fields are not refreshed here.
+        ' As in the other grids, ChangeValueFieldsFromPS refreshes the passport date and contract
+        ' fields here.
         cmbPS.SelectedIndex = cmbPS.FindStringExact(GridUK.CurrentRow.Cells("UK_N_PS").FormattedValue.ToString)
+
+        ChangeValueFieldsFromPS()
 
     End Sub
 
