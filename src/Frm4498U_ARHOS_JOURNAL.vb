@@ -41,8 +41,8 @@ Public Class Frm4498U_ARHOS_JOURNAL
     Private strFULLNAME_FILE_FROM_DB_TEMP As String = ""
     ''' <summary>
     ''' Path whose bytes Save4498U reads, checks and sends as the notice. Check_UVED sets it from
-    ''' tbReplyFile, FillFieldsCurFile sets it to the temp copy of a stored notice, and
-    ''' DeleteKVITFromDB clears it; otherwise it keeps its last value.
+    ''' tbReplyFile, FillFieldsCurFile clears it and then sets it to the temp copy of a stored
+    ''' notice, if any, and DeleteKVITFromDB clears it; otherwise it keeps its last value.
     ''' </summary>
     Private strFULLNAME_FILE_FOR_DB As String = ""
 
@@ -82,11 +82,11 @@ Public Class Frm4498U_ARHOS_JOURNAL
         mLegend.Add(Color.Red, "Архивный файл не принят")
         mLegend.Add(Color.Green, "Архивный файл отправлен")
         GridDoc.Legend = mLegend
-        ' Row colour follows KVIT_REZ_ARH: NULL is green, "2" is red and any other value is black.
+        ' Row colour follows KVIT_REZ_ARH: NULL and "0" are green, "2" is red and any other value is black.
         ' These colours must match the legend keys above.
         GridDoc.GetRowColor = Function(index As Integer)
                                   Dim RowColor As Color
-                                  If IsDBNull(GridDoc.Item("KVIT_REZ_ARH", index).Value) Then
+                                  If IsDBNull(GridDoc.Item("KVIT_REZ_ARH", index).Value) OrElse GridDoc.Item("KVIT_REZ_ARH", index).FormattedValue.ToString = "0" Then
                                       RowColor = Color.Green
                                   ElseIf GridDoc.Item("KVIT_REZ_ARH", index).FormattedValue.ToString = "2" Then
                                       RowColor = Color.Red
@@ -105,7 +105,7 @@ Public Class Frm4498U_ARHOS_JOURNAL
             btnSave.Enabled = False
         End If
 
-        tbNUM_F_BEG.Focus()
+        tbNUM_F_BEG.Select()
         Call SetLabelsBold(Me)
 
     End Sub
@@ -526,6 +526,7 @@ Public Class Frm4498U_ARHOS_JOURNAL
         ' Runs on every current-cell change, including moves between cells of the same row, so a
         ' notice file picked for one row is never saved against another.
         tbReplyFile.Text = ""
+        strFULLNAME_FILE_FOR_DB = ""
         If GridDoc.CurrentRowIndex >= 0 Then
             CurrentARJ_ID = CInt(GridDoc.CurrentRow.Cells("ARJ_ID").FormattedValue)
 
@@ -743,6 +744,7 @@ Public Class Frm4498U_ARHOS_JOURNAL
         FrmM.ShowDialog()
         ' An empty sDate from FrmMonth leaves the field unchanged.
         tbDATE_F_BEG.Text = IIf(FrmM.sDate.Trim.Length > 0, FrmM.sDate.Trim, tbDATE_F_BEG.Text)
+        FrmM.Dispose()
     End Sub
 
     Private Sub btnMonth_DATE_F_END_Click(sender As Object, e As EventArgs) Handles btnMonth_DATE_F_END.Click
@@ -750,6 +752,7 @@ Public Class Frm4498U_ARHOS_JOURNAL
         Dim FrmM As New FrmMonth(sDate, False)
         FrmM.ShowDialog()
         tbDATE_F_END.Text = IIf(FrmM.sDate.Trim.Length > 0, FrmM.sDate.Trim, tbDATE_F_END.Text)
+        FrmM.Dispose()
     End Sub
 
     Private Sub btnMonth_DATE_O_Click(sender As Object, e As EventArgs) Handles btnMonth_DATE_O.Click
@@ -757,6 +760,7 @@ Public Class Frm4498U_ARHOS_JOURNAL
         Dim FrmM As New FrmMonth(sDate, False)
         FrmM.ShowDialog()
         tbDATE_O.Text = IIf(FrmM.sDate.Trim.Length > 0, FrmM.sDate.Trim, tbDATE_O.Text)
+        FrmM.Dispose()
     End Sub
 
 #Region "5. Выбор файла ИЭС с диска"
@@ -992,7 +996,7 @@ Public Class Frm4498U_ARHOS_JOURNAL
     Private Sub LblImageInDB_TextChanged(sender As Object, e As EventArgs) Handles LblImageInDB.TextChanged
         If LblImageInDB.Text.Trim.Length > 0 Then
             btnShowReplyInDB.Enabled = True
-            btnDelReplyInDB.Enabled = True
+            btnDelReplyInDB.Enabled = Not BCCAS.Current.User.IsAUDIT
         Else
             btnShowReplyInDB.Enabled = False
             btnDelReplyInDB.Enabled = False
