@@ -37,6 +37,7 @@ Public Class Frm4498U_ARHOS_JOURNAL_DETAILS
         ' Disposing the placeholder page removes it from TabFilter, which leaves TabCurEM as the
         ' only page.
         TabFilter.SelectedTab = TabCurEM
+        sCaption = Me.Text
         TabNotVisible.Dispose()
 
 
@@ -52,6 +53,7 @@ Public Class Frm4498U_ARHOS_JOURNAL_DETAILS
         btnShowReplyInDB.Enabled = False
 
         FillFieldsARJFile()
+        If Me.IsDisposed Then Exit Sub
 
         Dim dict As New Dictionary(Of Color, String)
         dict.Add(Color.Black, "Все нарушения, входящие в ЭС, приняты")
@@ -82,7 +84,7 @@ Public Class Frm4498U_ARHOS_JOURNAL_DETAILS
             btnSaveStatusNULL.Enabled = False
         End If
 
-        cmbStatus_Check.Focus()
+        cmbStatus_Check.Select()
 
     End Sub
 
@@ -279,6 +281,8 @@ Public Class Frm4498U_ARHOS_JOURNAL_DETAILS
                 BufferLength = UBound(DataArray) + 1
                 ' If no temp path comes back, the label still reports the stored file but no temp
                 ' copy is written.
+                strFULLNAME_FILE_FROM_DB_TEMP = ""
+                btnShowReplyInDB.Enabled = False
                 TempName = SpecialDirectory.CreateTempFile(GridDoc.CurrentRow.Cells("KVIT_FILENAME").FormattedValue.ToString)
                 If TempName.Length = 0 Then
                     Exit Sub
@@ -299,6 +303,7 @@ Public Class Frm4498U_ARHOS_JOURNAL_DETAILS
                 ' replaces the path used for saving.
                 strFULLNAME_FILE_FROM_DB_TEMP = TempName
                 strFULLNAME_FILE_FOR_DB = TempName
+                btnShowReplyInDB.Enabled = True
             End If
 
         Else
@@ -425,10 +430,10 @@ Public Class Frm4498U_ARHOS_JOURNAL_DETAILS
             Dim sFirstSymbol As String = System.IO.Path.GetFileName(tbReplyFile.Text.Trim).Substring(0, 1)
             If sFirstSymbol = "F" Then
                 ' Получена ИЭС о принятии ЭС
-                cmbStatus_Check.SelectedIndex = cmbStatus_Check.FindStringExact("Получено ИЭС о принятии ЭС")
+                cmbStatus_Check.SelectedIndex = cmbStatus_Check.FindStringExact("Получено ИЭС о принятии ( об отказе в принятии )")
             ElseIf sFirstSymbol = "E" Then
                 ' Получена ИЭС об отказе в принятии ЭС
-                cmbStatus_Check.SelectedIndex = cmbStatus_Check.FindStringExact("Получена ИЭС об отказе в принятии ЭС")
+                cmbStatus_Check.SelectedIndex = cmbStatus_Check.FindStringExact("Получено ИЭС о принятии ( об отказе в принятии )")
             Else
                 cmbStatus_Check.SelectedIndex = -1
             End If
@@ -534,7 +539,7 @@ Public Class Frm4498U_ARHOS_JOURNAL_DETAILS
         intFiltr = 0
         Me.Text = sCaption
         If GridDoc.CurrentRowIndex >= 0 Then
-            FillGrid(GridDoc.CurrentRow.Cells("NPP_ID").FormattedValue)
+            FillGrid(GridDoc.CurrentRow.Cells("OS_ID").FormattedValue)
         Else
             FillGrid(0)
         End If
@@ -544,7 +549,7 @@ Public Class Frm4498U_ARHOS_JOURNAL_DETAILS
         intFiltr = 1
         Me.Text = sCaption & ": фильтр -> Получено ИЭС о принятии ЭС"
         If GridDoc.CurrentRowIndex >= 0 Then
-            FillGrid(GridDoc.CurrentRow.Cells("NPP_ID").FormattedValue)
+            FillGrid(GridDoc.CurrentRow.Cells("OS_ID").FormattedValue)
         Else
             FillGrid(0)
         End If
@@ -554,7 +559,7 @@ Public Class Frm4498U_ARHOS_JOURNAL_DETAILS
         intFiltr = 2
         Me.Text = sCaption & ": фильтр -> Получено ИЭС об отказе в принятии ЭС"
         If GridDoc.CurrentRowIndex >= 0 Then
-            FillGrid(GridDoc.CurrentRow.Cells("NPP_ID").FormattedValue)
+            FillGrid(GridDoc.CurrentRow.Cells("OS_ID").FormattedValue)
         Else
             FillGrid(0)
         End If
@@ -564,7 +569,7 @@ Public Class Frm4498U_ARHOS_JOURNAL_DETAILS
         intFiltr = 3
         Me.Text = sCaption & " фильтр -> ЭС отправлено (ожидает ИЭС о принятии (об отказе в принятии) ЭС)"
         If GridDoc.CurrentRowIndex >= 0 Then
-            FillGrid(GridDoc.CurrentRow.Cells("NPP_ID").FormattedValue)
+            FillGrid(GridDoc.CurrentRow.Cells("OS_ID").FormattedValue)
         Else
             FillGrid(0)
         End If
@@ -575,12 +580,12 @@ Public Class Frm4498U_ARHOS_JOURNAL_DETAILS
 
     ''' <summary>
     ''' A non-empty label means a stored receipt exists, so the view and delete buttons follow the
-    ''' label text.
+    ''' label text; the delete button stays off for audit users.
     ''' </summary>
     Private Sub LblImageInDB_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles LblImageInDB.TextChanged
         If LblImageInDB.Text.Trim.Length > 0 Then
             btnShowReplyInDB.Enabled = True
-            btnDelReplyInDB.Enabled = True
+            btnDelReplyInDB.Enabled = Not Current.User.IsAUDIT
         Else
             btnShowReplyInDB.Enabled = False
             btnDelReplyInDB.Enabled = False
