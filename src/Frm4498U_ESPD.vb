@@ -114,8 +114,8 @@ Public Class Frm4498U_ESPD
             lbStatus.Text = (gridSPD.CurrentRow.Index + 1).ToString & " / " & gridSPD.RowCount.ToString()
             btnViewECopy.Enabled = Not IsDBNull(gridSPD.CurrentRow.Cells("GF_FILES_ID").Value)
             btnSelectECopy.Enabled = True
-            btnCreateArchive.Enabled = True
-            btnCreateECopy.Enabled = True
+            btnCreateArchive.Enabled = Not Current.User.IsAUDIT
+            btnCreateECopy.Enabled = Not Current.User.IsAUDIT
         Else
             btnViewECopy.Enabled = False
             btnSelectECopy.Enabled = False
@@ -1039,16 +1039,14 @@ EndArchive:
             Dim tYearPeriod As String = cmbYear.Text.Trim
             Dim tDECADE As Integer = cmbDecade.SelectedIndex + 1
 
-            ' NUM_F is read back from the archive name: three characters at offset 32. In names
-            ' built by MakeARJFileName, that offset holds only when the bank-number part is nine
-            ' characters long. The sum is 6 for "ARHSPD", 6 for the period, 1 underscore, 9 for
-            ' REGNB, 1 underscore, 8 for the date and 1 underscore, giving 32. Any change to the
-            ' name layout or to the length of REGNB moves the number.
+            ' NUM_F is read back from the archive name: the characters between the last underscore
+            ' and the extension, as built by MakeARJFileName. Any change to the end of the name
+            ' layout moves the number.
             Dim strSQL As String = "EXECUTE U4498_ARHSPD_INSERT @BANK_ID" & vbTab & "        = " & Common.gBANK_ID.ToString _
                                     & ", @YEAR             = @YEAR" _
                                     & ",  @MONTH            = @MONTH" _
                                     & ",  @DECADE           = " & tDECADE.ToString _
-                                    & ",  @NUM_F            = " & CInt(sNameFileArc.Substring(32, 3)).ToString _
+                                    & ",  @NUM_F            = " & CInt(sNameFileArc.Substring(sNameFileArc.LastIndexOf("_"c) + 1, sNameFileArc.LastIndexOf("."c) - sNameFileArc.LastIndexOf("_"c) - 1)).ToString _
                                     & ", @DATE_F           = " & Common.FormatDateForSQL(tbDATE_F.Text.Trim).ToString _
                                     & ",  @DATE_O           = " & Common.FormatDateForSQL(tbDATE_O.Text.Trim).ToString _
                                     & ",  @VERSPO           = @VERSPO" _
@@ -1233,8 +1231,8 @@ EndArchive:
             lbStatus.Text = (gridSPD.CurrentRow.Index + 1).ToString & " / " & gridSPD.RowCount.ToString()
             btnViewECopy.Enabled = Not IsDBNull(gridSPD.CurrentRow.Cells("GF_FILES_ID").Value)
             btnSelectECopy.Enabled = True
-            btnCreateArchive.Enabled = True
-            btnCreateECopy.Enabled = True
+            btnCreateArchive.Enabled = Not Current.User.IsAUDIT
+            btnCreateECopy.Enabled = Not Current.User.IsAUDIT
         Else
             btnViewECopy.Enabled = False
             btnSelectECopy.Enabled = False

@@ -622,6 +622,26 @@ Public Class Jobs13_BuildTests
             CloseMainWindow()
             Common.gPathTemp = kept
         End Try
+        ' An auditor gets the decade's violation listed, but neither copies nor an archive made of it.
+        Dim buttons As String = Nothing
+        main = MainWindow()
+        Try
+            AsAuditor(Sub()
+                          Using answers = New ModalAnswers().Answer(Of Frm4498U_ESPD)(
+                              Sub(f)
+                                  f.cmbYear.SelectedItem = "2025"
+                                  f.cmbMonth.SelectedIndex = 6
+                                  f.cmbDecade.SelectedIndex = 0
+                                  Run(f, "FillgridSPD")
+                                  buttons = (f.gridSPD.RowCount > 0) & "|" & f.btnCreateECopy.Enabled & "|" & f.btnCreateArchive.Enabled
+                              End Sub)
+                              Run(main, "mnu4498U_MakeESPD_Click")
+                          End Using
+                      End Sub)
+        Finally
+            CloseMainWindow()
+        End Try
+        Assert.Equal("True|False|False", buttons)
         Assert.Equal({violation}, listed)
         Assert.True(ticked)
         Assert.Equal({before(0) + 1, before(1) + 1}, made)
