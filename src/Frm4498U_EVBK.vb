@@ -110,7 +110,7 @@ Public Class Frm4498U_EVBK
             End If
             If Not Directory.Exists(Me.TbFilePath.Text) Then
                 MsgBox("Указан не существующий путь к каталогу для архивных файлов с ЭВБК.", MsgBoxStyle.Exclamation, Me.Text)
-                Me.BtnFolderBrowser.Focus()
+                Me.BtnFolderBrowser.Select()
             End If
         End If
 
@@ -122,7 +122,7 @@ Public Class Frm4498U_EVBK
 
             If Not Directory.Exists(Me.TbFilePathToEM.Text) Then
                 MsgBox("Указан не существующий путь к каталогу для электронных ВБК.", MsgBoxStyle.Exclamation, Me.Text)
-                Me.BtnFolderBrowserEM.Focus()
+                Me.BtnFolderBrowserEM.Select()
                 ' If the XML directory is missing, the grid is not filled and archiving stays
                 ' disabled.
                 Me.btnMakeFile.Enabled = False
@@ -223,14 +223,16 @@ Public Class Frm4498U_EVBK
     End Function
 
     ''' <summary>
-    ''' The subfolder is appended only when the base path has no trailing backslash. Load removes
-    ''' that backslash. The folder is created if it is missing.
+    ''' The subfolder is appended after a single backslash, whether or not the base path already
+    ''' ends with one. Load removes a trailing backslash. The folder is created if it is missing.
     ''' </summary>
     Private Sub FillFullPathToARJ(ByRef Path As String)
         Path = TbFilePath.Text.Trim
         If Me.chkNewDirectory.Checked And Me.tbNewDirectory.Text.Trim.Length > 0 Then
             If Path.Trim.Substring(Path.Trim.Length - 1, 1) <> "\" Then
                 Path = Path & "\" & Me.tbNewDirectory.Text.Trim
+            Else
+                Path = Path & Me.tbNewDirectory.Text.Trim
             End If
             If Not Directory.Exists(Path) Then
                 Directory.CreateDirectory(Path)
@@ -792,12 +794,12 @@ lbl_MAKE_ARJ_EX:
         ElseIf Me.TbFilePathToEM.Text.Trim.Length = 0 Then
             Beep()
             MsgBox("Отсутствует Путь к каталогу с электронными ВБК.", MsgBoxStyle.Exclamation, Me.Text)
-            Me.BtnFolderBrowser.Focus()
+            Me.BtnFolderBrowserEM.Focus()
             Exit Function
         ElseIf Not Directory.Exists(Me.TbFilePathToEM.Text.Trim) Then
             Beep()
             MsgBox("Указан не существующий путь к каталогу с электронными ВБК.", MsgBoxStyle.Exclamation, Me.Text)
-            Me.TbFilePath.Focus()
+            Me.BtnFolderBrowserEM.Focus()
             Exit Function
         ElseIf Me.chkNewDirectoryEM.Checked AndAlso Me.tbNewDirectoryEM.Text.Trim.Length = 0 Then
             Beep()
@@ -807,6 +809,8 @@ lbl_MAKE_ARJ_EX:
         End If
 
         ' DS_VIOL.Tables(0) exists only after FillVIOL has completed without error.
+        If DS_VIOL.Tables.Count = 0 Then Exit Function
+
         For i As Long = 0 To DS_VIOL.Tables(0).Rows.Count - 1
             strPS_ID = DS_VIOL.Tables(0).Rows(i).Item("N_PS").ToString.Trim
 
@@ -851,6 +855,8 @@ lbl_MAKE_ARJ_EX:
         If Me.chkNewDirectoryEM.Checked And Me.tbNewDirectoryEM.Text.Trim.Length > 0 Then
             If Path.Trim.Substring(Path.Trim.Length - 1, 1) <> "\" Then
                 Path = Path & "\" & Me.tbNewDirectoryEM.Text.Trim
+            Else
+                Path = Path & Me.tbNewDirectoryEM.Text.Trim
             End If
             If Not Directory.Exists(Path) Then
                 Directory.CreateDirectory(Path)
@@ -1316,6 +1322,9 @@ lbl_MAKE_ARJ_EX:
         End If
         If Not Me.chkNewDirectoryEM.Checked Then
             Me.tbNewDirectoryEM.Text = ""
+            If Directory.Exists(Me.TbFilePathToEM.Text.Trim) Then
+                Call FillGrid_VBK(Me.TbFilePathToEM.Text.Trim)
+            End If
         End If
 
         ' The grid switches to the subfolder only if it already exists. Otherwise it keeps showing
@@ -1324,6 +1333,8 @@ lbl_MAKE_ARJ_EX:
             Dim sFullPathToEM As String = Me.TbFilePathToEM.Text.Trim
             If sFullPathToEM.Trim.Substring(sFullPathToEM.Trim.Length - 1, 1) <> "\" Then
                 sFullPathToEM = sFullPathToEM & "\" & Me.tbNewDirectoryEM.Text.Trim
+            Else
+                sFullPathToEM = sFullPathToEM & Me.tbNewDirectoryEM.Text.Trim
             End If
             If Directory.Exists(sFullPathToEM) Then
                 Call FillGrid_VBK(sFullPathToEM)
@@ -1338,6 +1349,7 @@ lbl_MAKE_ARJ_EX:
         frm.ShowDialog()
         ' An empty result from the calendar keeps the current date.
         Me.tbDATE_F.Text = IIf(frm.sDate.Trim.Length > 0, frm.sDate.Trim, Me.tbDATE_F.Text)
+        frm.Dispose()
         Me.SetArchiveFileName()
     End Sub
     Private Sub btnMonth_DATE_O_Click(sender As Object, e As EventArgs) Handles btnMonth_DATE_O.Click
@@ -1346,6 +1358,7 @@ lbl_MAKE_ARJ_EX:
         Dim frm As New FrmMonth(s, False)
         frm.ShowDialog()
         Me.tbDATE_O.Text = IIf(frm.sDate.Trim.Length > 0, frm.sDate.Trim, Me.tbDATE_O.Text)
+        frm.Dispose()
     End Sub
 
     ''' <summary>
