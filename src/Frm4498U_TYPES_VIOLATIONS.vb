@@ -90,7 +90,7 @@ Public Class Frm4498U_TYPES_VIOLATIONS
         End If
 
         ' Focus starts on the number field, although the name comes first in tab order.
-        Me.tbN_ACCEPT_AKT.Focus()
+        Me.tbN_ACCEPT_AKT.Select()
 
     End Sub
 
