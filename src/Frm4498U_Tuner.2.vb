@@ -942,13 +942,14 @@ Partial Public Class Frm4498U_Tuner
         ' Reached only when both writes completed without raising an error.
         Return True
 ERROR_PROBLEM:
-        ' The handler is cleared first so that an error while beeping or showing the message
-        ' goes to the caller instead of back to this label.
+        ' The error text is kept, then the handler is cleared so that an error while beeping or
+        ' showing the message goes to the caller instead of back to this label.
+        Dim strErrDescription As String = VB.Err.Description
         On Error GoTo 0
         VB.Beep()
         ' The message says, in Russian, that writing to the file failed. It then shows the
         ' settings file path and the error description on separate lines.
-        VB.MsgBox("Ошибка записи информации в файл " & vbNewLine & Common.gBCCASSETFileName & vbNewLine & VB.Err.Description, VB.MsgBoxStyle.Exclamation, "Сообщение об ошибке")
+        VB.MsgBox("Ошибка записи информации в файл " & vbNewLine & Common.gBCCASSETFileName & vbNewLine & strErrDescription, VB.MsgBoxStyle.Exclamation, "Сообщение об ошибке")
         ' The caller receives False and decides what to do. The checkbox states on the form
         ' are not reverted here.
         Return False
