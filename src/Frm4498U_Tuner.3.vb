@@ -42,10 +42,11 @@ Partial Public Class Frm4498U_Tuner
         Return True
 
 Err_:
+        Dim strErrDesc As String = Err.Description
         ' Clears the trap so an error in the message box does not re-enter this handler.
         On Error GoTo 0
         Beep()
-        MsgBox("Ошибка записи информации в файл " & vbNewLine & gBCCASSETFileName & vbNewLine & Err.Description, MsgBoxStyle.Exclamation, "Сообщение об ошибке")
+        MsgBox("Ошибка записи информации в файл " & vbNewLine & gBCCASSETFileName & vbNewLine & strErrDesc, MsgBoxStyle.Exclamation, "Сообщение об ошибке")
         Return False
     End Function
 
