@@ -692,11 +692,11 @@ Partial Public Class Frm4498U_Tuner
 ' their new values in the file and their flags. The failing key and every key after it keep their
 ' previous values in both places. Nothing already written is rolled back.
 Err_:
-        On Error GoTo 0
         Beep()
         ' The message shows the settings file path on a line of its own, between CR LF pairs, so
         ' the user can see which file could not be written.
         MsgBox("Ошибка записи информации в файл " & Chr(13) & Chr(10) & gBCCASSETFileName & Chr(13) & Chr(10) & Err.Description, MsgBoxStyle.Exclamation, "Сообщение об ошибке")
+        On Error GoTo 0
         ' False tells the caller that only part of the settings may have been saved.
         SaveForAutoMode_181I = False
         Exit Function
