@@ -868,11 +868,11 @@ Partial Public Class Frm4498U_Tuner
 ' flags written before the failure keep their new values. Those after it keep their old values, so
 ' the file can end up partly updated.
 METKA_ERR:
-        On Error GoTo 0
         ' The method ends here after the message. The caller gets no separate signal that the save
         ' was incomplete.
         Beep()
         MsgBox("Ошибка записи информации в файл " & vbNewLine & gBCCASSETFileName & vbNewLine & Err.Description, MsgBoxStyle.Exclamation, "Сообщение об ошибке")
+        On Error GoTo 0
     End Sub
 
 #End Region
