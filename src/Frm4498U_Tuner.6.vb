@@ -34,11 +34,11 @@ Partial Public Class Frm4498U_Tuner
         SaveForHandeMode_UP = True
         Exit Function
 Saveenable_err:
-        On Error GoTo 0
         Beep()
         MsgBox("Ошибка записи информации в файл " & vbCrLf _
         & gBCCASSETFileName & vbCrLf _
         & Err.Description, Global.Microsoft.VisualBasic.MsgBoxStyle.Exclamation, "Сообщение об ошибке")
+        On Error GoTo 0
         SaveForHandeMode_UP = False
     End Function
 
@@ -81,11 +81,11 @@ Saveenable_err:
         SaveForHandeMode_RESOL = True
         Exit Function
 Saveenable_err:
-        On Error GoTo 0
         Beep()
         MsgBox("Ошибка записи информации в файл " & vbCrLf _
         & gBCCASSETFileName & vbCrLf _
         & Err.Description, Global.Microsoft.VisualBasic.MsgBoxStyle.Exclamation, "Сообщение об ошибке")
+        On Error GoTo 0
         SaveForHandeMode_RESOL = False
     End Function
 
