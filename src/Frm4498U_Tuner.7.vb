@@ -609,13 +609,14 @@ Partial Public Class Frm4498U_Tuner
 
 ' Reached only through the error jump, because Return True exits before this label.
 ErrorOpenINIFile:
+        Dim strErrDescription As String = Err.Description
         ' With the handler switched off, an error raised while showing the message goes to the
         ' caller instead of jumping back to this label.
         On Error GoTo 0
         Beep()
         ' Only the first failed write is reported. Control never returns to the list after
         ' this point, so the remaining options are not attempted.
-        MsgBox("Ошибка записи информации в файл " & vbNewLine & gBCCASSETFileName & vbNewLine & Err.Description, MsgBoxStyle.Exclamation, "Сообщение об ошибке")
+        MsgBox("Ошибка записи информации в файл " & vbNewLine & gBCCASSETFileName & vbNewLine & strErrDescription, MsgBoxStyle.Exclamation, "Сообщение об ошибке")
         ' False tells the caller that the file may hold a mix of new and old values. The form
         ' controls still show what the user chose, since nothing here resets them.
         Return False
