@@ -67,6 +67,7 @@ Partial Public Class Frm4498U_Tuner
             On Error GoTo 0
 
             'Формировать ПП 138-2-5 в ручную, введя номер резолюции
+            On Error GoTo ErrorHandler
             If chk138_2_5.Checked = True Then
                 INIFILES.SetPrivateIni(gAppName, "I_138_2_5_HANDE", "1", gBCCASSETFileName)
                 bln138_2_5_HANDE = True
@@ -99,6 +100,7 @@ Partial Public Class Frm4498U_Tuner
             On Error GoTo 0
 
             'Формировать ПП 138-2-6 в ручную, введя номер резолюции
+            On Error GoTo ErrorHandler
             If chk138_2_6.Checked = True Then
                 INIFILES.SetPrivateIni(gAppName, "I_138_2_6_HANDE", "1", gBCCASSETFileName)
                 bln138_2_6_HANDE = True
@@ -131,6 +133,7 @@ Partial Public Class Frm4498U_Tuner
             On Error GoTo 0
 
             'Формировать ПП 138-2-9 в ручную, введя номер резолюции
+            On Error GoTo ErrorHandler
             If chk138_2_9.Checked = True Then
                 INIFILES.SetPrivateIni(gAppName, "I_138_2_9_HANDE", "1", gBCCASSETFileName)
                 bln138_2_9_HANDE = True
@@ -163,6 +166,7 @@ Partial Public Class Frm4498U_Tuner
             On Error GoTo 0
 
             'Формировать ПП 138-3-8 в ручную, введя номер резолюции
+            On Error GoTo ErrorHandler
             If chk138_3_8.Checked = True Then
                 INIFILES.SetPrivateIni(gAppName, "I_138_3_8_HANDE", "1", gBCCASSETFileName)
                 bln138_3_8_HANDE = True
@@ -195,6 +199,7 @@ Partial Public Class Frm4498U_Tuner
             On Error GoTo 0
 
             'Формировать ПП 138-3-10 в ручную, введя номер резолюции
+            On Error GoTo ErrorHandler
             If chk138_3_10.Checked = True Then
                 INIFILES.SetPrivateIni(gAppName, "I_138_3_10_HANDE", "1", gBCCASSETFileName)
                 bln138_3_10_HANDE = True
@@ -227,6 +232,7 @@ Partial Public Class Frm4498U_Tuner
             On Error GoTo 0
 
             'Формировать ПП 138-3-11 в ручную, введя номер резолюции
+            On Error GoTo ErrorHandler
             If chk138_3_11.Checked = True Then
                 INIFILES.SetPrivateIni(gAppName, "I_138_3_11_HANDE", "1", gBCCASSETFileName)
                 bln138_3_11_HANDE = True
@@ -259,6 +265,7 @@ Partial Public Class Frm4498U_Tuner
             On Error GoTo 0
 
             'Формировать ПП 138-3-15 в ручную, введя номер резолюции
+            On Error GoTo ErrorHandler
             If chk138_3_15.Checked = True Then
                 INIFILES.SetPrivateIni(gAppName, "I_138_3_15_HANDE", "1", gBCCASSETFileName)
                 bln138_3_15_HANDE = True
@@ -292,6 +299,7 @@ Partial Public Class Frm4498U_Tuner
 
 
             'Формировать ПП 138-6-5-1 в ручную, введя номер резолюции
+            On Error GoTo ErrorHandler
             If chk138_6_5_1.Checked = True Then
                 INIFILES.SetPrivateIni(gAppName, "I_138_6_5_1_HANDE", "1", gBCCASSETFileName)
                 bln138_6_5_1_HANDE = True
@@ -324,6 +332,7 @@ Partial Public Class Frm4498U_Tuner
             On Error GoTo 0
 
             'Формировать ПП 138-6-5-2 в ручную, введя номер резолюции
+            On Error GoTo ErrorHandler
             If chk138_6_5_2.Checked = True Then
                 INIFILES.SetPrivateIni(gAppName, "I_138_6_5_2_HANDE", "1", gBCCASSETFileName)
                 bln138_6_5_2_HANDE = True
@@ -356,6 +365,7 @@ Partial Public Class Frm4498U_Tuner
             On Error GoTo 0
 
             'Формировать ПП 138-6-5-3 в ручную, введя номер резолюции
+            On Error GoTo ErrorHandler
             If chk138_6_5_3.Checked = True Then
                 INIFILES.SetPrivateIni(gAppName, "I_138_6_5_3_HANDE", "1", gBCCASSETFileName)
                 bln138_6_5_3_HANDE = True
@@ -388,6 +398,7 @@ Partial Public Class Frm4498U_Tuner
             On Error GoTo 0
 
             'Формировать ПП 138-6-5-4 в ручную, введя номер резолюции
+            On Error GoTo ErrorHandler
             If chk138_6_5_4.Checked = True Then
                 ' From 138-6-5-4 on, a type may have only the manual-creation key and no SPR or
                 ' OPL default. 138-11-10, 138-12-5, 138-12-6 and 138-16-3 go back to the three-key
@@ -401,6 +412,7 @@ Partial Public Class Frm4498U_Tuner
             On Error GoTo 0
 
             'Формировать ПП 138-6-5-5 в ручную, введя номер резолюции
+            On Error GoTo ErrorHandler
             If chk138_6_5_5.Checked = True Then
                 INIFILES.SetPrivateIni(gAppName, "I_138_6_5_5_HANDE", "1", gBCCASSETFileName)
                 bln138_6_5_5_HANDE = True
@@ -411,6 +423,7 @@ Partial Public Class Frm4498U_Tuner
             On Error GoTo 0
 
             'Формировать ПП 138-6-5-6 в ручную, введя номер резолюции
+            On Error GoTo ErrorHandler
             If chk138_6_5_6.Checked = True Then
                 INIFILES.SetPrivateIni(gAppName, "I_138_6_5_6_HANDE", "1", gBCCASSETFileName)
                 bln138_6_5_6_HANDE = True
@@ -421,6 +434,7 @@ Partial Public Class Frm4498U_Tuner
             On Error GoTo 0
 
             'Формировать ПП 138-6-5-7 в ручную, введя номер резолюции
+            On Error GoTo ErrorHandler
             If chk138_6_5_7.Checked = True Then
                 INIFILES.SetPrivateIni(gAppName, "I_138_6_5_7_HANDE", "1", gBCCASSETFileName)
                 bln138_6_5_7_HANDE = True
@@ -431,6 +445,7 @@ Partial Public Class Frm4498U_Tuner
             On Error GoTo 0
 
             'Формировать ПП 138-6-12-1 в ручную, введя номер резолюции
+            On Error GoTo ErrorHandler
             If chk138_6_12_1.Checked = True Then
                 INIFILES.SetPrivateIni(gAppName, "I_138_6_12_1_HANDE", "1", gBCCASSETFileName)
                 bln138_6_12_1_HANDE = True
@@ -441,6 +456,7 @@ Partial Public Class Frm4498U_Tuner
             On Error GoTo 0
 
             'Формировать ПП 138-6-12-4 в ручную, введя номер резолюции
+            On Error GoTo ErrorHandler
             If chk138_6_12_4.Checked = True Then
                 INIFILES.SetPrivateIni(gAppName, "I_138_6_12_4_HANDE", "1", gBCCASSETFileName)
                 bln138_6_12_4_HANDE = True
@@ -451,6 +467,7 @@ Partial Public Class Frm4498U_Tuner
             On Error GoTo 0
 
             'Формировать ПП 138-8-4 в ручную, введя номер резолюции
+            On Error GoTo ErrorHandler
             If chk138_8_4.Checked = True Then
                 INIFILES.SetPrivateIni(gAppName, "I_138_8_4_HANDE", "1", gBCCASSETFileName)
                 bln138_8_4_HANDE = True
@@ -461,6 +478,7 @@ Partial Public Class Frm4498U_Tuner
             On Error GoTo 0
 
             'Формировать ПП 138-8-8 в ручную, введя номер резолюции
+            On Error GoTo ErrorHandler
             If chk138_8_8.Checked = True Then
                 INIFILES.SetPrivateIni(gAppName, "I_138_8_8_HANDE", "1", gBCCASSETFileName)
                 bln138_8_8_HANDE = True
@@ -471,6 +489,7 @@ Partial Public Class Frm4498U_Tuner
             On Error GoTo 0
 
             'Формировать ПП 138-9-1-2 в ручную, введя номер резолюции
+            On Error GoTo ErrorHandler
             If chk138_9_1_2.Checked = True Then
                 INIFILES.SetPrivateIni(gAppName, "I_138_9_1_2_HANDE", "1", gBCCASSETFileName)
                 bln138_9_1_2_HANDE = True
@@ -481,6 +500,7 @@ Partial Public Class Frm4498U_Tuner
             On Error GoTo 0
 
             'Формировать ПП 138-9-2-1 в ручную, введя номер резолюции
+            On Error GoTo ErrorHandler
             If chk138_9_2_1.Checked = True Then
                 INIFILES.SetPrivateIni(gAppName, "I_138_9_2_1_HANDE", "1", gBCCASSETFileName)
                 bln138_9_2_1_HANDE = True
@@ -491,6 +511,7 @@ Partial Public Class Frm4498U_Tuner
             On Error GoTo 0
 
             'Формировать ПП 138-9-2-2 в ручную, введя номер резолюции
+            On Error GoTo ErrorHandler
             If chk138_9_2_2.Checked = True Then
                 INIFILES.SetPrivateIni(gAppName, "I_138_9_2_2_HANDE", "1", gBCCASSETFileName)
                 bln138_9_2_2_HANDE = True
@@ -501,6 +522,7 @@ Partial Public Class Frm4498U_Tuner
             On Error GoTo 0
 
             'Формировать ПП 138-9-7 в ручную, введя номер резолюции
+            On Error GoTo ErrorHandler
             If chk138_9_7.Checked = True Then
                 INIFILES.SetPrivateIni(gAppName, "I_138_9_7_HANDE", "1", gBCCASSETFileName)
                 bln138_9_7_HANDE = True
@@ -511,6 +533,7 @@ Partial Public Class Frm4498U_Tuner
             On Error GoTo 0
 
             'Формировать ПП 138-9-8 в ручную, введя номер резолюции
+            On Error GoTo ErrorHandler
             If chk138_9_8.Checked = True Then
                 INIFILES.SetPrivateIni(gAppName, "I_138_9_8_HANDE", "1", gBCCASSETFileName)
                 bln138_9_8_HANDE = True
@@ -521,6 +544,7 @@ Partial Public Class Frm4498U_Tuner
             On Error GoTo 0
 
             'Формировать ПП 138-11-10 в ручную, введя номер резолюции
+            On Error GoTo ErrorHandler
             If chk138_11_10.Checked = True Then
                 INIFILES.SetPrivateIni(gAppName, "I_138_11_10_HANDE", "1", gBCCASSETFileName)
                 bln138_11_10_HANDE = True
@@ -553,6 +577,7 @@ Partial Public Class Frm4498U_Tuner
             On Error GoTo 0
 
             'Формировать ПП 138-12-5 в ручную, введя номер резолюции
+            On Error GoTo ErrorHandler
             If chk138_12_5.Checked = True Then
                 INIFILES.SetPrivateIni(gAppName, "I_138_12_5_HANDE", "1", gBCCASSETFileName)
                 bln138_12_5_HANDE = True
@@ -585,6 +610,7 @@ Partial Public Class Frm4498U_Tuner
             On Error GoTo 0
 
             'Формировать ПП 138-12-6 в ручную, введя номер резолюции
+            On Error GoTo ErrorHandler
             If chk138_12_6.Checked = True Then
                 INIFILES.SetPrivateIni(gAppName, "I_138_12_6_HANDE", "1", gBCCASSETFileName)
                 bln138_12_6_HANDE = True
@@ -617,6 +643,7 @@ Partial Public Class Frm4498U_Tuner
             On Error GoTo 0
 
             'Формировать ПП 138-14-2 в ручную, введя номер резолюции
+            On Error GoTo ErrorHandler
             If chk138_14_2.Checked = True Then
                 INIFILES.SetPrivateIni(gAppName, "I_138_14_2_HANDE", "1", gBCCASSETFileName)
                 bln138_14_2_HANDE = True
@@ -627,6 +654,7 @@ Partial Public Class Frm4498U_Tuner
             On Error GoTo 0
 
             'Формировать ПП 138_16_3 в ручную, введя номер резолюции
+            On Error GoTo ErrorHandler
             If chk138_16_3.Checked = True Then
                 INIFILES.SetPrivateIni(gAppName, "I_138_16_3_HANDE", "1", gBCCASSETFileName)
                 bln138_16_3_HANDE = True
@@ -690,9 +718,8 @@ Partial Public Class Frm4498U_Tuner
             ' every successful save would also beep and show the error message.
             Exit Sub
 ErrorHandler: 'Error has occurred.
-            ' Error trapping is switched off first, so an error raised while the message box is
-            ' shown does not jump back to this label.
-            On Error GoTo 0
+            ' Error trapping is switched off only after the message has read Err.Description,
+            ' because any On Error statement clears Err.
             ' The beep comes before the modal message box, so the user gets an audible cue first.
             Beep()
             ' The error path does not rethrow, and the success message is not shown. Nothing is
@@ -700,6 +727,7 @@ ErrorHandler: 'Error has occurred.
             ' flags are already updated. Keys after it keep their old values in both the file and
             ' memory, so the two can end up reflecting different save attempts.
             MsgBox("Ошибка записи информации в файл " & vbNewLine & gBCCASSETFileName & vbNewLine & Err.Description, MsgBoxStyle.Exclamation, "Сообщение об ошибке")
+            On Error GoTo 0
         End If
     End Sub
 
