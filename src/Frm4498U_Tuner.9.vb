@@ -114,7 +114,7 @@ Partial Public Class Frm4498U_Tuner
     Dim strSQL As String
     Dim intRC As Integer
     ' This is what the function returns when an exception occurs before intRC is assigned.
-    TUNER_DATA_SaveValue = 0
+    TUNER_DATA_SaveValue = 10
     Try
       strSQL = "EXECUTE TUNER_DATA_UPDATE_VALUE_BY_NAME " & _
                "  @BANK_ID =  " & gBANK_ID.ToString() & "," & _
