@@ -219,6 +219,12 @@ Public Class Frm4512U_ECKR
                         Catch ex As Exception
                         End Try
                     End If
+                Else
+                    Try
+                        FileClose(iNFileProtokol)
+                        File.Delete(sNameFileProtokol)
+                    Catch exFile As Exception
+                    End Try
                 End If
             End If
         End If
@@ -605,7 +611,7 @@ Public Class Frm4512U_ECKR
 
     Private Sub GridDoc_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridDoc.CurrentCellChanged
         LbCount.Text = IIf(GridDocCount = 0, "0", (GridDoc.CurrentRowIndex + 1).ToString()) + " / " + GridDocCount.ToString()
-        LbToolBar.Text = IIf(GridDocCount = 0, "", GridDoc.Item(GridDoc.CurrentRowIndex, TSGrids.GetColNumberByName(ts, tsColumnsCount, "NAMER")).ToString().Trim)
+        LbToolBar.Text = If(GridDocCount = 0, "", GridDoc.Item(GridDoc.CurrentRowIndex, TSGrids.GetColNumberByName(ts, tsColumnsCount, "NAMER")).ToString().Trim)
     End Sub
 
     Private Sub GridDoc_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridDoc.Click
@@ -678,10 +684,10 @@ Public Class Frm4512U_ECKR
 
                         strParamValue = ""
                         intLinkDoubleFiles = 0
-                        ' Only the first row of the result and the first row of each new N_PS
-                        ' reach case 0, which is the only place a number is read from the
-                        ' database.
-                        If i = 0 Then
+                        ' Only the first row of the result, a row below an unticked row and the
+                        ' first row of each new N_PS reach case 0, which is the only place a
+                        ' number is read from the database.
+                        If i = 0 OrElse DSXml.Tables(0).Rows(i - 1).Item("SELECT_FLAG") <> True Then
                             intLinkDoubleFiles = 0
                         Else
 
@@ -716,7 +722,7 @@ Public Class Frm4512U_ECKR
                         End If
 
                         ' The change number in the file name depends on the row directly above in
-                        ' the result, whether or not that row is ticked. Rows of one contract must
+                        ' the result when that row is ticked. Rows of one contract must
                         ' therefore arrive grouped by N_PS, then by document date and number, then
                         ' by part. Case 0 takes a fresh number from the database, case 1 adds one
                         ' to the running number, and case 2 reuses it. Example: if the database
