@@ -139,7 +139,10 @@ Public Class Frm4512U_ECKR_ARJ
         If intProtCreated <> 0 Then Exit Sub
 
         intFIsCreated = MakeTitleProtokol(strPathToProtokol, intFileProtokol, sFullPathToARJ)
-        If intFIsCreated <> 0 Then Exit Sub
+        If intFIsCreated <> 0 Then
+            FileClose(intFileProtokol)
+            Exit Sub
+        End If
 
         SetFormDisabled()
         If MakeFileARJ(sFullPathToARJ, intFileProtokol, strPathToProtokol) Then
@@ -699,6 +702,7 @@ Public Class Frm4512U_ECKR_ARJ
                                     ' contents of that archive are printed to the protocol but get
                                     ' no detail rows.
                                     If AddHeadArchive(sFullPathToARJ.Trim, aNameFileArc(j), FILE_ID, sERRORMSG) Then
+                                        Dim bHeadExists As Boolean = True
                                         For k = 0 To arrDETAILS.Count - 1
                                             intRowsCount += 1
                                             ' The row number is padded to 8 characters and the
@@ -713,9 +717,10 @@ Public Class Frm4512U_ECKR_ARJ
                                             ' Only entries that pass the ECKR name rules get a
                                             ' detail row. Signature files appear in the protocol
                                             ' but are not recorded in U4512_ECKR_DETAILS.
-                                            If IsFileEC(fiEC) Then
+                                            If bHeadExists AndAlso IsFileEC(fiEC) Then
                                                 If Not AddDetailsArchive(aNameFileArc(j), fiEC, FILE_ID, sERRORMSG) Then
                                                     Print(iNFileProtokol, vbCrLf & sERRORMSG & vbCrLf & vbCrLf)
+                                                    bHeadExists = False
                                                 End If
                                             End If
                                         Next
@@ -1164,6 +1169,7 @@ Public Class Frm4512U_ECKR_ARJ
         Dim fi As FileInfo
 
         For Each fi In arrFiles.GetFiles
+            If fi.Name.IndexOf(".") < 0 Then Continue For
             ' A signature belongs to the ECKR when it has the same part before the first dot and a
             ' different full extension. It must also end in the signature extension and carry
             ' ".pdf.", ".tif." or ".tiff." in its name, in either all-lower or all-upper case. The
@@ -1310,9 +1316,13 @@ Public Class Frm4512U_ECKR_ARJ
                 End Try
 
             End If
-            ' The source ECKR is deleted right after archiving. From then on only the volumes
+            ' The source ECKR is deleted right after successful archiving. From then on only the volumes
             ' stand for it in the folder.
-            AddFileToArjArchive(CStr(sFile_EC), TbFilePathToEM.Text.Trim + "\" + sNameFileEC, 5000L)
+            If Not AddFileToArjArchive(CStr(sFile_EC), TbFilePathToEM.Text.Trim + "\" + sNameFileEC, 5000L) Then
+                MsgError("Ошибка при формировании многотомного архивного файла " + vbCrLf _
+                         + Path.GetFileNameWithoutExtension(sNameFileEC) + ".arj", Me.Text)
+                Return False
+            End If
             Try
                 Kill(TbFilePathToEM.Text.Trim + "\" + sNameFileEC)
             Catch ex As Exception
@@ -1500,7 +1510,7 @@ Public Class Frm4512U_ECKR_ARJ
                                                    ",  @GF_FILES_ID     = " + GF_FILES_ID.ToString() + _
                                                    ",  @N_PC            = @pN_PC" + _
                                                    ",  @CHANGES_NUMBER  = " + CInt(myFileInfo.Name.Substring(35, 4)).ToString() + _
-                                                   ",  @D_EC            = " + FormatDateForSQL3(Format(If(myFileInfo.CreationTime.Year <= 2011, myFileInfo.LastWriteTime, myFileInfo.CreationTime), "dd.MM.yyyy HH:mm:ss")) + _
+                                                   ",  @D_EC            = " + FormatDateForSQL3(Format(If(myFileInfo.CreationTime.Year < 2011, myFileInfo.LastWriteTime, myFileInfo.CreationTime), "dd.MM.yyyy HH:mm:ss")) + _
                                                    ",  @D_EC_LAST_WRITE = " + FormatDateForSQL3(Format(myFileInfo.LastWriteTime, "dd.MM.yyyy HH:mm:ss")) + _
                                                    ",  @SIZE_EC         = " + myFileInfo.Length.ToString() + _
                                                    ",  @ND              = @pND" + _
