@@ -903,7 +903,13 @@ Public Class Frm4512U_ECKR_ARJ_KVIT
                 Exit Function
             End If
 
-            Dim fsDoc As New System.IO.FileStream(sPathToKVITOK.Trim, IO.FileMode.OpenOrCreate, IO.FileAccess.Read)
+            Dim fsDoc As System.IO.FileStream
+            Try
+                fsDoc = New System.IO.FileStream(sPathToKVITOK.Trim, IO.FileMode.OpenOrCreate, IO.FileAccess.Read)
+            Catch ex As System.IO.IOException
+                MsgBox("Ошибка при чтении файла с уведомлением:" & vbCrLf & sPathToKVITOK.Trim & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "Чтение файла с уведомлением.")
+                Exit Function
+            End Try
             ' A zero-length file gives an empty array. The length is converted to Integer, so the
             ' file must fit within that range.
             ReDim Str(CInt(fsDoc.Length) - 1)
