@@ -510,7 +510,7 @@ Public Class Frm4512U_ECKR_JOURNAL
 
     Private Sub MnuColorOff_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuColorOff.Click
         Priz_Color = Not Priz_Color
-        GridDoc.Refresh()
+        FillGrid(CurrentFILE_ID, False)
     End Sub
     Private Sub MnuShowLeg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuShowLeg.Click
         Dim FrmLeg As New FrmLegenda4512U_JOURNAL
@@ -578,7 +578,7 @@ Public Class Frm4512U_ECKR_JOURNAL
 
         If strFULLNAME_FILE_FOR_DB.Trim.Length > 0 Then
             FS = New IO.FileStream(strFULLNAME_FILE_FOR_DB.Trim, IO.FileMode.OpenOrCreate, IO.FileAccess.Read)
-            ReDim FILE_FOR_DB(CInt(FS.Length))
+            ReDim FILE_FOR_DB(CInt(FS.Length) - 1)
             Try
                 FS.Read(FILE_FOR_DB, 0, CInt(FS.Length))
             Catch ioEx As IO.IOException
@@ -648,6 +648,7 @@ Public Class Frm4512U_ECKR_JOURNAL
     End Sub
     Private Sub FillFieldsCurFile()
         CurrentFILE_ID = 0
+        strFULLNAME_FILE_FROM_DB_TEMP = ""
         tbReplyFile.Text = ""
         strFULLNAME_FILE_FOR_DB = ""
         If GridDoc.CurrentRowIndex >= 0 And GridDocCount > 0 Then
@@ -709,12 +710,12 @@ Public Class Frm4512U_ECKR_JOURNAL
 
                 PathStr = BCCAS.SpecialDirectory.CreateTempFile(GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "REPLY_FILENAME")).ToString)
 
-                ' An empty temp path skips writing, and both path fields keep their earlier
-                ' values.
+                ' An empty temp path skips writing, and both path fields stay
+                ' empty.
                 If PathStr.Length <> 0 Then
                     Dim FS As New IO.FileStream(PathStr, IO.FileMode.OpenOrCreate, IO.FileAccess.Write)
                     Try
-                        FS.Write(ImgPict, 0, CInt(Santa_O))
+                        FS.Write(ImgPict, 0, CInt(Santa_O) + 1)
                     Catch ioEx As IO.IOException
                         MsgError("Ошибка при записи файла на диск. " & Chr(13) & Chr(10) & _
                             ioEx.Message & Chr(13) & Chr(10) & _
@@ -1164,7 +1165,7 @@ Public Class Frm4512U_ECKR_JOURNAL
     Private Sub LblImageInDB_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LblImageInDB.TextChanged
         If LblImageInDB.Text.Trim.Length > 0 Then
             btnShowReplyInDB.Enabled = True
-            btnDelReplyInDB.Enabled = True
+            btnDelReplyInDB.Enabled = Not BCCAS.Current.User.IsAUDIT
         Else
             btnShowReplyInDB.Enabled = False
             btnDelReplyInDB.Enabled = False

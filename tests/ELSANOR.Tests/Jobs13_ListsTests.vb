@@ -254,8 +254,32 @@ Public Class Jobs13_ListsTests
         Dim saved = Rows(db.ConnectionString(), "U4512_ECKR_DETAILS_SELECT_BY_FILE_ID", "@FILE_ID", fileID).Rows.Cast(Of DataRow).ToList()
         Assert.Equal({Path.GetFileName(receipt) & "|0|True", "|1|False"},
                      copies.Select(Function(n) saved.Single(Function(r) CInt(r("NPP_ID")) = n)).Select(Function(r) r("REPLY_FILENAME").ToString() & "|" & r("STATUS_CHECK").ToString() & "|" & (Not IsDBNull(r("REPLY"))).ToString()))
+        ' The notice and the receipt are stored as they are on disk, with no byte added.
+        Assert.Equal(File.ReadAllBytes(notice), CType(journal.Single(Function(r) CStr(r("ARJFILENAME")) = arjs(0))("REPLY"), Byte()))
+        Assert.Equal(File.ReadAllBytes(receipt), CType(saved.Single(Function(r) CInt(r("NPP_ID")) = copies(0))("REPLY"), Byte()))
         ' Each correction is stamped: «Дата корректировки» today, «Пользователь, выполнявший корректировку» the user.
         Assert.All(saved.Where(Function(r) copies.Contains(CInt(r("NPP_ID")))), Sub(r) Assert.Equal(Format(Date.Today, "dd.MM.yyyy") & "|Пользователь", String.Format("{0:dd.MM.yyyy}|{1}", r("DKOR"), r("UID_NAME"))))
+        ' An auditor moving to _001 (from _002) may open its stored notice, but not delete it.
+        Dim buttons As New List(Of String)
+        main = MainWindow()
+        Try
+            AsAuditor(Sub()
+                          Using answers = New ModalAnswers().
+                              Answer(Of Frm4512U_ECKR_JOURNAL)(
+                                  Sub(f)
+                                      Dim rows = Field(Of DataSet)(f, "DS").Tables(0).Rows.Cast(Of DataRow).ToList()
+                                      For Each a In {arjs(1), arjs(0)}
+                                          f.GridDoc.CurrentRowIndex = rows.FindIndex(Function(r) CStr(r("ARJFILENAME")) = a)
+                                      Next
+                                      buttons.Add(f.btnShowReplyInDB.Enabled & "|" & f.btnDelReplyInDB.Enabled)
+                                  End Sub)
+                              Run(main, "mnuEСKR_Journal_Click")
+                          End Using
+                      End Sub)
+        Finally
+            CloseMainWindow()
+        End Try
+        Assert.Equal({"True|False"}, buttons)
     End Sub
 
     ' 13.6 4512-У → ЭСКР → Формирование архивных файлов, then 13.7 Журнал регистрации архивных файлов: the signed
