@@ -77,6 +77,7 @@ Public Class Frm4512U_ECKR_JOURNAL_DETAILS
         ' The header is loaded first. If the file is missing, that method closes and disposes the
         ' form.
         FillFieldsARJFile()
+        If Me.IsDisposed Then Exit Sub
         FillGrid(0)
         ' Audit users get a read-only view. FillGrid re-enables these buttons whenever rows exist,
         ' so it repeats this same check at its end.
@@ -485,7 +486,8 @@ Public Class Frm4512U_ECKR_JOURNAL_DETAILS
         LbCount.Text = IIf(GridDocCount = 0, "0", (GridDoc.CurrentRowIndex + 1).ToString) & " / " _
                      & GridDocCount.ToString
 
-        LbNAMER.Text = IIf(GridDocCount = 0, "", _
+        LbNAMER.Text = ""
+        If GridDocCount > 0 Then LbNAMER.Text = IIf(GridDocCount = 0, "", _
                             GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "NAMER")).ToString.Trim)
 
         FillFieldsCurEM()
@@ -498,6 +500,7 @@ Public Class Frm4512U_ECKR_JOURNAL_DETAILS
     Private Sub FillFieldsCurEM()
         ' *** Заполнение полей текущего ЭККР
         CurrentNPP_ID = 0
+        strFULLNAME_FILE_FROM_DB_TEMP = ""
         ' The upload path is cleared for each row shown, so a row with no stored receipt sends
         ' none instead of the receipt of the row shown before it.
         strFULLNAME_FILE_FOR_DB = ""
@@ -560,8 +563,8 @@ Public Class Frm4512U_ECKR_JOURNAL_DETAILS
                 Dim lPtek As String = ""
                 Dim bb() As Byte
                 bb = DS.Tables(0).Rows(CurRowInDS(CType(GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "NPP_ID")), Integer)))("REPLY")
-                ' UBound gives the last index, so a 100-byte array gives 99.
-                lInteger = UBound(bb) ' ' ' номер последнего элемента массива 
+                ' Length gives the byte count, so a 100-byte array gives 100.
+                lInteger = bb.Length ' ' ' количество элементов массива 
                 lPtek = SpecialDirectory.CreateTempFile(GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "REPLY_FILENAME")).ToString)
                 ' An empty path from CreateTempFile skips the write and leaves the upload path
                 ' empty.
@@ -849,9 +852,8 @@ Public Class Frm4512U_ECKR_JOURNAL_DETAILS
             Select Case CType((DS.Tables(0).Rows(0).Item("RC")), Integer)
                 Case 0
                     saveFlag_Update_OK = True
-                    ' The grid is reloaded before the path is cleared. Reloading does not reset
-                    ' the path for a row without a receipt, so clearing it stops the next save
-                    ' from uploading the deleted file again.
+                    ' The grid is reloaded before the path is cleared. Clearing it stops the next
+                    ' save from uploading the deleted file again.
                     FillGrid((GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "NPP_ID"))))
                     strFULLNAME_FILE_FOR_DB = ""
                     MsgBox("Изменения внесены в базу данных.", MsgBoxStyle.Information, "Удаление из базы данных файла с квитанцией из ФНС России")
@@ -890,7 +892,7 @@ Public Class Frm4512U_ECKR_JOURNAL_DETAILS
 
                 ' The receipt file is read whole into memory before the connection is opened. A
                 ' read error ends the save with nothing written.
-                ss = New Byte(ff.Length) {}
+                ss = New Byte(CInt(ff.Length) - 1) {}
                 Try
                     ff.Read(ss, 0, CInt(ff.Length))
                 Catch ee As IOException
@@ -1053,10 +1055,10 @@ Public Class Frm4512U_ECKR_JOURNAL_DETAILS
     End Sub
 
     Private Sub MnuColorOff_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuColorOff.Click
-        ' Only the switch is flipped here. The column styles were created with the old value in
-        ' FillGrid.
+        ' The column styles take the switch at creation in FillGrid, so the grid is rebuilt on the
+        ' current message.
         Priz_Color = Not Priz_Color
-        GridDoc.Refresh()
+        FillGrid(CurrentNPP_ID)
     End Sub
 
     Private Sub MnuSaveStatusOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuSaveStatusOK.Click
