@@ -288,7 +288,7 @@ Public Class Frm4512U_ECKR_KVIT
                 ' Only names starting with FC or EC whose length without the extension is exactly
                 ' 55 are considered. The extension itself is not checked. All other files in the
                 ' folder are skipped silently.
-                If (fi.Name.ToString.Trim.Substring(0, 2) = "FC" Or fi.Name.ToString.Trim.Substring(0, 2) = "EC") And IsFormatKVIT(fi.Name.ToString.Trim, fi.Extension, 55) Then
+                If IsFormatKVIT(fi.Name.ToString.Trim, fi.Extension, 55) AndAlso (fi.Name.ToString.Trim.Substring(0, 2) = "FC" Or fi.Name.ToString.Trim.Substring(0, 2) = "EC") Then
                     ' Character 21 must be 5 or 6. Characters 25 to 33 must match the bank
                     ' registration number once underscores become slashes, e.g. a segment
                     ' 1234_5678 is compared as 1234/5678.
@@ -343,6 +343,8 @@ Public Class Frm4512U_ECKR_KVIT
 
                             If strValue.Trim.Length > 0 Then
                                 row("ES") = strValue
+                            Else
+                                row("SELECT_FLAG") = False
                             End If
                             strValue = GetValueFromXML(fi.FullName, "REZ_ES", Chech)
                             If strValue.Trim.Length > 0 Then
@@ -999,7 +1001,13 @@ Public Class Frm4512U_ECKR_KVIT
                 MsgBox("Указанный файл " & sPathToKVITOK & vbCrLf & " с квитанцией не найден.", MsgBoxStyle.Exclamation, Me.Text)
                 Exit Function
             Else
-                Dim oFS As New System.IO.FileStream(sPathToKVITOK.Trim, IO.FileMode.OpenOrCreate, IO.FileAccess.Read)
+                Dim oFS As System.IO.FileStream
+                Try
+                    oFS = New System.IO.FileStream(sPathToKVITOK.Trim, IO.FileMode.OpenOrCreate, IO.FileAccess.Read)
+                Catch ex As IOException
+                    MsgBox("Ошибка при чтении файла с квитанцией:" & vbCrLf & sPathToKVITOK.Trim & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "Чтение файла с квитанцией.")
+                    Exit Function
+                End Try
                 aBuf = New Byte(CInt(oFS.Length) - 1) {}
                 Try
                     oFS.Read(aBuf, 0, oFS.Length)
