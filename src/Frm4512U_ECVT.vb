@@ -150,6 +150,7 @@ Public Class Frm4512U_ECVT
         iFileProtokol, _
         FullPathECVT)
         If Result <> 0 Then  ' Ошибка записи файла протокола 
+            FileClose(iFileProtokol)
             Exit Sub
         End If
 
@@ -610,7 +611,7 @@ Public Class Frm4512U_ECVT
     ByVal e As System.EventArgs) _
     Handles GridDoc.CurrentCellChanged
         LbCount.Text = IIf(GridDocCount = 0, "0", (GridDoc.CurrentRowIndex + 1).ToString) + " / " + GridDocCount.ToString
-        LbToolBar.Text = IIf(GridDocCount = 0, "", GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "NAMER")).ToString.Trim)
+        LbToolBar.Text = If(GridDocCount = 0, "", GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "NAMER")).ToString.Trim)
 
     End Sub
 
@@ -692,11 +693,11 @@ Public Class Frm4512U_ECVT
                 ' у следующих записей будем сравнивать по сохраненным в переменных значениям
                 ' задаяем переменные для проверки на совпадение  первой части в новом документе
                 TypeSameFile = 0
-                ' Only the first table row, or a row whose N_PS differs from the row above, gets a
-                ' number from the database. Every other row is compared with row i-1 of the table,
-                ' whether or not that row is selected. The numbering therefore depends on the
-                ' order of rows returned by U4512_LIST_ECVT.
-                If i = 0 Then
+                ' Only the first table row, a row whose row above is not selected, or a row whose
+                ' N_PS differs from the row above, gets a number from the database. Every other
+                ' row is compared with the selected row i-1 of the table. The numbering therefore
+                ' depends on the order of rows returned by U4512_LIST_ECVT.
+                If i = 0 OrElse DSXml.Tables(0).Rows(i - 1).Item("SELECT_FLAG") <> True Then
                     TypeSameFile = 0
                 Else
                     sN_PS_Curr = DSXml.Tables(0).Rows(i).Item("N_PS")
@@ -984,7 +985,7 @@ Public Class Frm4512U_ECVT
                 For Each oFileInfo In oDirectoryInfo.GetFiles
                     ' Matches files by the part of the name before the first dot. This sets the
                     ' creation time on the copied message and on every archive volume.
-                    If oFileInfo.Name.ToString.Trim.Substring(0, oFileInfo.Name.ToString.Trim.IndexOf(".")) = IO.Path.GetFileNameWithoutExtension(sNameFileECVT) Then
+                    If oFileInfo.Name.ToString.Trim.IndexOf(".") >= 0 AndAlso oFileInfo.Name.ToString.Trim.Substring(0, oFileInfo.Name.ToString.Trim.IndexOf(".")) = IO.Path.GetFileNameWithoutExtension(sNameFileECVT) Then
 
                         ' изменяем дату создания архивного файла
                         IO.File.SetCreationTime(oFileInfo.FullName, dateCreate)
@@ -995,6 +996,9 @@ Public Class Frm4512U_ECVT
                 Common.MsgError("Ошибка при изменении даты файла электронного сообщения." + vbNewLine + ex.ToString, Me.Text)
                 Return False
             End Try
+        Else
+            Common.MsgError("Ошибка при формировании архивного файла " + sArjFileNameWithPath, Me.Text)
+            Return False
         End If
 
         ' удаляем файл ЭКВТ
