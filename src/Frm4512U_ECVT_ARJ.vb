@@ -220,6 +220,7 @@ Partial Public Class Frm4512U_ECVT_ARJ
 
         iError = MakeTitleProtokol(sFileProtokol, iNFileProtokol, sFullPathToARJ)
         If iError <> 0 Then
+            FileClose(iNFileProtokol)
             Exit Sub
         End If
 
@@ -977,6 +978,7 @@ Partial Public Class Frm4512U_ECVT_ARJ
             If GetArchiveFileNames(sFullPathToARJ.Trim + "\" + aNameFileArc(idx), lsArchiveFileNames, strArchiveFileNames) Then
                 If lsArchiveFileNames.Count > 0 Then
                     Dim FILE_ID As Int32 = 0
+                    Dim bDetailsFailed As Boolean = False
                     Dim sMsgError_H As String = ""
                     'Добавляем заголовок архивного файла в таблицу U4512_ECVT
                     If AddHeadArchive(sFullPathToARJ.Trim, aNameFileArc(idx), FILE_ID, sMsgError_H) Then
@@ -994,12 +996,13 @@ Partial Public Class Frm4512U_ECVT_ARJ
                             ' The FileInfo points into the source folder, so its dates and size
                             ' are the source file's. Signature files are printed to the protocol,
                             ' but only names passing IsFileEC get a journal detail row.
-                            If IsFileEC(myFileInfo) Then
+                            If Not bDetailsFailed AndAlso IsFileEC(myFileInfo) Then
                                 Dim sMsgError_D As String = ""
-                                ' A failed detail row is written to the protocol and the loop
-                                ' continues with the next name.
+                                ' A failed detail row is written to the protocol; the loop
+                                ' continues with the next name but adds no more detail rows.
                                 If AddDetailsArchive(aNameFileArc(idx), myFileInfo, FILE_ID, sMsgError_D) = False Then
                                     Print(iNFileProtokol, vbCrLf + sMsgError_D + vbCrLf + vbCrLf)
+                                    bDetailsFailed = True
                                 End If
                             End If
                         Next
@@ -1078,6 +1081,7 @@ Partial Public Class Frm4512U_ECVT_ARJ
                    "и укажите каталог для временных файлов" + vbCrLf + _
                    "(раздел ""3. Прочие каталоги для хранения и обработки информации"")." + vbCrLf, _
                    MsgBoxStyle.Information, Me.Text)
+            Exit Function
         ElseIf Me.tbNUM_F.Text.Trim.Length = 0 Then
             'Сообщение об ошибке
             Beep()
@@ -1562,6 +1566,9 @@ Partial Public Class Frm4512U_ECVT_ARJ
     Private Function CheckExistUKEP(ByVal arrFiles As DirectoryInfo, ByVal aFileES As FileInfo, ByRef FileUKEP As String) As Boolean
         Dim myFileInfo As FileInfo
         For Each myFileInfo In arrFiles.GetFiles
+            If myFileInfo.Name.IndexOf(".") < 0 Then
+                Continue For
+            End If
             ' Match rules: same text before the first dot; a different suffix after the first dot,
             ' which excludes the message file itself; a last extension equal to the signature
             ' extension; and ".pdf.", ".tif." or ".tiff." in the name, in all-lower or all-upper
@@ -2105,7 +2112,10 @@ Partial Public Class Frm4512U_ECVT_ARJ
             End Try
         End If
 
-        AddFileToArjArchive(sFullPathToARJ, Me.TbFilePathToEM.Text.Trim + "\" + sNameFileEC, 5000L)
+        If Not AddFileToArjArchive(sFullPathToARJ, Me.TbFilePathToEM.Text.Trim + "\" + sNameFileEC, 5000L) Then
+            MsgError("Ошибка при формировании архивного файла " + sFullPathToARJ, Me.Text)
+            Return False
+        End If
         Try
             ' The source is deleted after archiving. If the delete fails, False is returned but
             ' the archive stays.
