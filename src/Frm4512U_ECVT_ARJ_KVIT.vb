@@ -358,12 +358,13 @@ Public Class Frm4512U_ECVT_ARJ_KVIT
                             row("SELECT_FLAG") = False
                         End If
 
-                        TagValue = GetValueFromXML(File.FullName, "OPER", CheckXML)
+                        Dim OptionalTagOK As Boolean = True
+                        TagValue = GetValueFromXML(File.FullName, "OPER", OptionalTagOK)
                         If TagValue.Trim.Length > 0 Then
                             row("OPER") = TagValue
                         End If
 
-                        TagValue = GetValueFromXML(File.FullName, "TEL_OPER", CheckXML)
+                        TagValue = GetValueFromXML(File.FullName, "TEL_OPER", OptionalTagOK)
                         If TagValue.Trim.Length > 0 Then
                             row("TEL_OPER") = TagValue
                         End If
