@@ -453,6 +453,7 @@ Public Class Frm4512U_ECVT_JOURNAL
 
         btnEdit.Enabled = False
         btnDel.Enabled = False
+        btnSave.Enabled = False
 
         ' The grid is emptied before validation, so a failed check leaves no rows that disagree
         ' with the conditions shown.
@@ -572,6 +573,7 @@ Public Class Frm4512U_ECVT_JOURNAL
     'Цветовая поддержка вкл/откл
     Private Sub MnuColorOff_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuColorOff.Click
         Priz_Color = Not Priz_Color
+        FillGrid(CurrentFILE_ID, False)
         GridDoc.Refresh()
     End Sub
 
@@ -584,12 +586,12 @@ Public Class Frm4512U_ECVT_JOURNAL
     'Сохранить
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
 
-        Dim pPR_KVITOK As String = "NULL"
+        Dim pPR_KVITOK As String = ""
 
         If Me.Check() Then
 
             ' Here the edit combo index 0..2 maps straight to codes "0".."2", because that combo
-            ' has no blank item. With no selection the initial "NULL" text is passed.
+            ' has no blank item. With no selection the initial empty text is passed.
             Select Case cmbPR_KVITOK.SelectedIndex
                 Case 0
                     pPR_KVITOK = "0"
@@ -644,7 +646,7 @@ Public Class Frm4512U_ECVT_JOURNAL
             ' An empty path means no notice is attached, and the file is not read.
             If Me.strFULLNAME_FILE_FOR_DB.Trim.Length > 0 Then
                 MyFile = New System.IO.FileStream(strFULLNAME_FILE_FOR_DB.Trim, IO.FileMode.OpenOrCreate, IO.FileAccess.Read)
-                ReDim REPLY_FROM_DB(CInt(MyFile.Length))
+                ReDim REPLY_FROM_DB(CInt(MyFile.Length) - 1)
                 Try
                     MyFile.Read(REPLY_FROM_DB, 0, CInt(MyFile.Length))
 
@@ -670,7 +672,7 @@ Public Class Frm4512U_ECVT_JOURNAL
                 cmd.Parameters.Add(New System.Data.SqlClient.SqlParameter("@BANK_ID", BCCAS.Current.Bank.ID))
                 cmd.Parameters.Add(New System.Data.SqlClient.SqlParameter("@UID", BCCAS.Current.User.UID))
                 cmd.Parameters.Add(New System.Data.SqlClient.SqlParameter("@FILE_ID", CInt(GridDoc.Item(Me.GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "FILE_ID")))))
-                cmd.Parameters.Add(New System.Data.SqlClient.SqlParameter("@PR_KVITOK", pPR_KVITOK))
+                cmd.Parameters.Add(New System.Data.SqlClient.SqlParameter("@PR_KVITOK", IIf(pPR_KVITOK.Length = 0, DBNull.Value, pPR_KVITOK)))
                 cmd.Parameters.Add(New System.Data.SqlClient.SqlParameter("@PRIM", IIf(tbPRIM.Text.Trim.Length = 0, DBNull.Value, tbPRIM.Text.Trim)))
 
                 ' @DATE_O and @D_REPLY are added only when filled in; omitted parameters are left
@@ -736,6 +738,8 @@ Public Class Frm4512U_ECVT_JOURNAL
                     Case "2"
                         cmbPR_KVITOK.SelectedIndex = 2
                 End Select
+            Else
+                cmbPR_KVITOK.SelectedIndex = -1
             End If
 
             If IsDBNull(GridDoc.Item(Me.GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "PRIM"))) Then
@@ -772,11 +776,9 @@ Public Class Frm4512U_ECVT_JOURNAL
                 Dim FullDataFromDB() As Byte
                 Dim UPPER As Long
                 FullDataFromDB = DS.Tables(0).Rows(CurRowInDS(CInt(GridDoc.Item(Me.GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "FILE_ID"))))).Item("REPLY")
-                ' The stored notice is one byte longer than the file it came from: Save4512U sizes
-                ' its buffer with ReDim, which takes an upper bound. Writing back UBound bytes
-                ' undoes that extra byte. A 100-byte file is held as 101 bytes (0..100), and 100
-                ' bytes are written here. Changing either side alone alters the restored file.
-                UPPER = UBound(FullDataFromDB)
+                ' The whole stored notice is written back: Save4512U stores exactly the file's
+                ' bytes. Changing either side alone alters the restored file.
+                UPPER = FullDataFromDB.Length
                 FullFileNameTemp = BCCAS.SpecialDirectory.CreateTempFile(GridDoc.Item(Me.GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "REPLY_FILENAME")).ToString)
                 ' A non-zero length counts as True; an empty path skips the write and leaves both
                 ' path fields empty.
