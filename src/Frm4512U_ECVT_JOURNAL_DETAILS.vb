@@ -89,6 +89,7 @@ Public Class Frm4512U_ECVT_JOURNAL_DETAILS
         btnShowReplyInDB.Enabled = False
 
         FillFieldsARJFile()
+        If Me.IsDisposed Then Exit Sub
         FillGrid(0)
 
         ' Текущее ЭКВТ - Редактировать можно только одно поле.
@@ -433,7 +434,10 @@ Public Class Frm4512U_ECVT_JOURNAL_DETAILS
     'Оставил только потому, что стиль тут не совсем обычный
     Private Sub GridDoc_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridDoc.CurrentCellChanged
         LbCount.Text = IIf(GridDocCount = 0, "0", (GridDoc.CurrentRowIndex + 1).ToString) & " / " & GridDocCount.ToString
-        LbNAMER.Text = IIf(GridDocCount = 0, "", CStr(GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "NAMER")).ToString.Trim))
+        LbNAMER.Text = ""
+        If GridDocCount > 0 Then
+            LbNAMER.Text = CStr(GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "NAMER")).ToString.Trim)
+        End If
         FillFieldsCurEM()
     End Sub
 
@@ -501,10 +505,9 @@ Public Class Frm4512U_ECVT_JOURNAL_DETAILS
                 Dim strFULLNAME_FILE_FROM_DB As String = ""
                 Dim lngLength As Long
                 myImage = CType(DS.Tables(0).Rows(CurRowInDS(GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "NPP_ID"))))("REPLY"), System.Byte())
-                ' UBound is the last index, not the count, so a stored 101-byte REPLY writes 100
-                ' bytes. This pairs with the Length + 1 array built in SaveEM; the two must change
-                ' together or the file gains or loses a byte.
-                lngLength = UBound(myImage)
+                ' The whole stored REPLY is written. This pairs with the Length-sized array built
+                ' in SaveEM; the two must change together or the file gains or loses a byte.
+                lngLength = myImage.Length
                 strFULLNAME_FILE_FROM_DB = SpecialDirectory.CreateTempFile(GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "REPLY_FILENAME")).ToString)
                 ' An empty path means no temp file was made, so nothing is written and the upload
                 ' path stays empty.
@@ -794,10 +797,9 @@ Public Class Frm4512U_ECVT_JOURNAL_DETAILS
 
         If Me.strFULLNAME_FILE_FOR_DB.Trim.Length > 0 Then
             Dim myfile As New System.IO.FileStream(Me.strFULLNAME_FILE_FOR_DB.Trim, System.IO.FileMode.OpenOrCreate, System.IO.FileAccess.Read)
-            ' The array gets Length + 1 elements because a VB array bound is the top index, not
-            ' the count. A 100-byte file therefore becomes a 101-byte array whose last byte stays
-            ' zero, and that longer array is what goes into REPLY.
-            myImage = New Byte(CInt(myfile.Length)) {}
+            ' The array bound is Length - 1 because a VB array bound is the top index, not the
+            ' count, so the array holds exactly the file's bytes and that is what goes into REPLY.
+            myImage = New Byte(CInt(myfile.Length) - 1) {}
             Try
                 myfile.Read(myImage, 0, CInt(myfile.Length))
             Catch ex As System.IO.IOException
@@ -1073,6 +1075,7 @@ Public Class Frm4512U_ECVT_JOURNAL_DETAILS
         ' Reloads after the receipts form closes so any status changes made there show in the
         ' list.
         FrmSPR.ShowDialog()
+        FrmSPR.Dispose()
 
         If GridDoc.CurrentRowIndex >= 0 Then
             FillGrid(GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "NPP_ID")))

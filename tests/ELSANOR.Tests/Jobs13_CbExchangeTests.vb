@@ -357,6 +357,7 @@ Public Class Jobs13_CbExchangeTests
         Dim saved = Rows(db.ConnectionString(), "U4512_ECVT_DETAILS_SELECT_BY_FILE_ID", "@FILE_ID", fileID).Rows.Cast(Of DataRow).ToList()
         Assert.Equal({Path.GetFileName(receipt) & "|0|True", "|1|False"},
                      copies.Select(Function(n) saved.Single(Function(r) CInt(r("NPP_ID")) = n)).Select(Function(r) r("REPLY_FILENAME").ToString() & "|" & r("STATUS_CHECK").ToString() & "|" & (Not IsDBNull(r("REPLY"))).ToString()))
+        Assert.Equal(File.ReadAllBytes(receipt), CType(saved.Single(Function(r) CInt(r("NPP_ID")) = copies(0))("REPLY"), Byte()))
     End Sub
 
     ' 13.2 4512-У → ЭСВТ → Формирование архивных файлов: the signed messages are listed and packed into the day's
