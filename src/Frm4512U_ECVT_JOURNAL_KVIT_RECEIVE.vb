@@ -32,6 +32,7 @@ Public Class Frm4512U_ECVT_JOURNAL_KVIT_RECEIVE
     ''' </summary>
     Private strFULLNAME_FILE_FROM_DB_TEMP As String = ""
     Private strFULLNAME_FILE_FOR_DB As String = ""
+    Private DeleteReplyOK As Boolean = False
 
     ''' <summary>
     ''' Holds the grid's data and is cleared and refilled by FillGrid.
@@ -437,7 +438,10 @@ Public Class Frm4512U_ECVT_JOURNAL_KVIT_RECEIVE
     Private Sub GridDoc_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridDoc.CurrentCellChanged
 
         LbCount.Text = CStr(IIf(GridDocCount = 0, "0", (GridDoc.CurrentRowIndex + 1).ToString)) & " / " & GridDocCount.ToString
-        LbNAMER.Text = CStr(IIf(GridDocCount = 0, "", GridDoc(GridDoc.CurrentRowIndex, TSGrids.GetColNumberByName(ts, tsColumnsCount, "NAMER")).ToString.Trim))
+        LbNAMER.Text = ""
+        If GridDocCount > 0 AndAlso GridDoc.CurrentRowIndex >= 0 Then
+            LbNAMER.Text = CStr(IIf(GridDocCount = 0, "", GridDoc(GridDoc.CurrentRowIndex, TSGrids.GetColNumberByName(ts, tsColumnsCount, "NAMER")).ToString.Trim))
+        End If
         FillFieldsCurEM()
 
     End Sub
@@ -629,8 +633,9 @@ Public Class Frm4512U_ECVT_JOURNAL_KVIT_RECEIVE
         ' The delete has to run first. SetStatusForES reloads the grid on success, and that moves
         ' the current row both procedures read FILE_ID and NPP_ID from.
         If BCCAS.Message.Question("Вы действительно хотите удалить из базы данных файл с квитанцией из ФНС России?", Me.Text, True) = Windows.Forms.DialogResult.Yes Then
+            DeleteReplyOK = False
             DeleteReplyFromDB()
-            SetStatusForES()
+            If DeleteReplyOK Then SetStatusForES()
         End If
     End Sub
 
@@ -695,6 +700,7 @@ Public Class Frm4512U_ECVT_JOURNAL_KVIT_RECEIVE
             Select Case CInt(DS.Tables(0).Rows(0).Item("RC"))
                 Case 0
                     strFULLNAME_FILE_FOR_DB = ""
+                    DeleteReplyOK = True
                 Case 10
                     MsgError("Ошибка при удалении из базы данных файла с квитанцией из ФНС России.", "Удаление из базы данных файла с квитанцией из ФНС России")
                     Exit Sub
