@@ -476,9 +476,9 @@ Public Class Frm4512U_ESKR_ARJ
                 End If
                 iCountSelectPS = 0
                 For i = 0 To DSXml.Tables(0).Rows.Count - 1
-                    If DSXml.Tables(0).Rows(i).Item("PR_UKEP").ToString.Trim.Length > 0 Then iCountSelectPS += 1
+                    If DSXml.Tables(0).Rows(i).Item("SELECT_FLAG") = True AndAlso DSXml.Tables(0).Rows(i).Item("PR_UKEP").ToString.Trim.Length > 0 Then iCountSelectPS += 1
                 Next i
-                If iCountSelectPS < DSXml.Tables(0).Rows.Count Then
+                If iCountSelectPS < intCountSelectPS Then
                     Beep()
                     If MsgBox("Не все выбранные для архивации ЭСКР подписаны УКЭП." & vbCrLf _
                               & vbCrLf & "Продолжить выполнение операции ?" & vbCrLf, MsgBoxStyle.Question + MsgBoxStyle.OkCancel, Me.Text) = vbCancel Then
@@ -971,7 +971,7 @@ Public Class Frm4512U_ESKR_ARJ
                                           DS_PS.Tables(0).Rows(0).Item("RESIDENT_ID").ToString(), _
                                           DS_PS.Tables(0).Rows(0).Item("PS_ID").ToString(), _
                                           DSXml.Tables(0).Rows(i).Item("N_PS").ToString(), _
-                                          Format(If((DSXml.Tables(0).Rows(i).Item("FileCreationTime").Year > 2011), DSXml.Tables(0).Rows(i).Item("FileCreationTime"), DSXml.Tables(0).Rows(i).Item("FileLastWriteTime")), "dd.MM.yyyy HH:mm:ss"), _
+                                          Format(If((DSXml.Tables(0).Rows(i).Item("FileCreationTime").Year >= 2011), DSXml.Tables(0).Rows(i).Item("FileCreationTime"), DSXml.Tables(0).Rows(i).Item("FileLastWriteTime")), "dd.MM.yyyy HH:mm:ss"), _
                                           Format(DSXml.Tables(0).Rows(i).Item("FileLastWriteTime"), "dd.MM.yyyy HH:mm:ss"), _
                                           DSXml.Tables(0).Rows(i).Item("FileLegth").ToString(), _
                                           DSXml.Tables(0).Rows(i).Item("FileName").ToString()) Then
