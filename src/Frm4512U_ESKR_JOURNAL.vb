@@ -503,9 +503,10 @@ Public Class Frm4512U_ESKR_JOURNAL
     End Sub
 
     Private Sub MnuColorOff_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuColorOff.Click
-        ' The repaint picks up the new colour setting, and Popup shows the matching item text.
+        ' The column styles take the switch at creation in FillGrid, so the grid is rebuilt on the
+        ' current archive file; Popup shows the matching item text.
         Priz_Color = Not Priz_Color
-        GridDoc.Refresh()
+        FillGrid(CurrentFILE_ID, False)
     End Sub
 
     Private Sub MnuShowLeg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuShowLeg.Click
@@ -567,10 +568,8 @@ Public Class Frm4512U_ESKR_JOURNAL
 
         If Me.strFULLNAME_FILE_FOR_DB.Trim.Length > 0 Then
             Dim sFileZAPOSmo As New System.IO.FileStream(Me.strFULLNAME_FILE_FOR_DB.Trim, System.IO.FileMode.OpenOrCreate, System.IO.FileAccess.Read)
-            ' ReDim takes an upper bound, so the array gets Length + 1 elements and the last one
-            ' stays zero. Only Length bytes are read into it. The read-back in FillFieldsCurFile
-            ' writes UBound bytes, which drops that trailing byte again.
-            ReDim FileStr(sFileZAPOSmo.Length)
+            ' ReDim takes an upper bound, so Length - 1 gives exactly Length elements.
+            ReDim FileStr(sFileZAPOSmo.Length - 1)
             Try
                 sFileZAPOSmo.Read(FileStr, 0, CInt(sFileZAPOSmo.Length))
             Catch ex As IO.IOException
@@ -649,6 +648,7 @@ Public Class Frm4512U_ESKR_JOURNAL
         CurrentFILE_ID = 0
         tbReplyFile.Text = ""
         strFULLNAME_FILE_FOR_DB = ""
+        strFULLNAME_FILE_FROM_DB_TEMP = ""
 
         If GridDoc.CurrentRowIndex >= 0 And GridDocCount > 0 Then
             CurrentFILE_ID = CType(Me.GridDoc(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "FILE_ID")), Integer)
@@ -700,11 +700,9 @@ Public Class Frm4512U_ESKR_JOURNAL
                 Dim ReadFileStream() As Byte
                 ReadFileStream = DS.Tables(0).Rows(CurRowInDS(CType(Me.GridDoc(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "FILE_ID")), Integer)))("REPLY")
                 Dim lengthFStream As Long
-                ' UBound is one less than the array length. Save4512U sizes the stored array with
-                ' ReDim to the file length, which adds one zero byte. Writing UBound bytes here
-                ' restores the original size: a 100-byte file is stored as 101 bytes and written
-                ' back as 100.
-                lengthFStream = UBound(ReadFileStream)
+                ' The whole stored notice is written back: a 100-byte file stored by Save4512U
+                ' comes back as 100 bytes.
+                lengthFStream = ReadFileStream.Length
 
                 ' Each time a row with a stored notice becomes current, the blob is written to a
                 ' temp file, and btnShowReplyInDB opens that copy.
@@ -716,7 +714,7 @@ Public Class Frm4512U_ESKR_JOURNAL
                     Catch ex As IO.IOException
                         MsgError("Ошибка при записи файла на диск. " & vbCrLf & _
                                         ex.Message & vbCrLf & ex.Source.ToString, "Сообщение об ошибке")
-                        ' On a write error, both temp paths keep their previous values.
+                        ' On a write error, neither path is set to the new temp file.
                         Exit Sub
                     Finally
                         WriteFileStream.Close()
@@ -1115,7 +1113,7 @@ Public Class Frm4512U_ESKR_JOURNAL
     Private Sub LblImageInDB_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles LblImageInDB.TextChanged
         If LblImageInDB.Text.Trim.Length > 0 Then
             btnShowReplyInDB.Enabled = True
-            btnDelReplyInDB.Enabled = True
+            btnDelReplyInDB.Enabled = Not BCCAS.Current.User.IsAUDIT
         Else
             btnShowReplyInDB.Enabled = False
             btnDelReplyInDB.Enabled = False

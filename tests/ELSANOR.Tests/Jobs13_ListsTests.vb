@@ -374,6 +374,30 @@ Public Class Jobs13_ListsTests
         Dim journal = Rows(db.ConnectionString(), "U4512_ESKR_SELECT").Rows.Cast(Of DataRow).ToList()
         Assert.Equal({"UV" & Path.GetFileNameWithoutExtension(arjs(0)) & ".xml|1|True", "|2|False"},
                      arjIDs.Select(Function(id) journal.Single(Function(r) CInt(r("FILE_ID")) = id)).Select(Function(r) r("REPLY_FILENAME").ToString() & "|" & r("PR_KVITOK").ToString() & "|" & (Not IsDBNull(r("REPLY"))).ToString()))
+        ' The notice and the receipt are stored as they are on disk, with no byte added.
+        Assert.Equal(Text.Encoding.ASCII.GetBytes("<UV/>"), CType(journal.Single(Function(r) CInt(r("FILE_ID")) = arjIDs(0))("REPLY"), Byte()))
+        Assert.Equal(File.ReadAllBytes(receipt), CType(saved.Single(Function(r) CStr(r("N_PC")) = nPs)("REPLY"), Byte()))
+        ' An auditor moving to _001 (from _002) may open its stored notice, but not delete it.
+        Dim buttons As New List(Of String)
+        main = MainWindow()
+        Try
+            AsAuditor(Sub()
+                          Using answers = New ModalAnswers().
+                              Answer(Of Frm4512U_ESKR_JOURNAL)(
+                                  Sub(f)
+                                      Dim rows = Field(Of DataSet)(f, "DS").Tables(0).Rows.Cast(Of DataRow).ToList()
+                                      For Each id In {arjIDs(1), arjIDs(0)}
+                                          f.GridDoc.CurrentRowIndex = rows.FindIndex(Function(r) CInt(r("FILE_ID")) = id)
+                                      Next
+                                      buttons.Add(f.btnShowReplyInDB.Enabled & "|" & f.btnDelReplyInDB.Enabled)
+                                  End Sub)
+                              Run(main, "mnuESKR_Journal_Click")
+                          End Using
+                      End Sub)
+        Finally
+            CloseMainWindow()
+        End Try
+        Assert.Equal({"True|False"}, buttons)
     End Sub
 
 End Class
