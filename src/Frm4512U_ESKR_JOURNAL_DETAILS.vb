@@ -58,6 +58,7 @@ Public Class Frm4512U_ESKR_JOURNAL_DETAILS
 
         'Заполнение реквизитов архивного файла
         FillFieldsARJFile()
+        If Me.IsDisposed Then Exit Sub
 
         'Заполнение сетки
         FillGrid(0)
@@ -391,7 +392,7 @@ Public Class Frm4512U_ESKR_JOURNAL_DETAILS
     Private Sub GridDoc_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridDoc.CurrentCellChanged
 
         LbCount.Text = IIf(GridDocCount = 0, "0", (GridDoc.CurrentRowIndex + 1).ToString) & " / " & GridDocCount.ToString
-        LbNAMER.Text = IIf(GridDocCount = 0, "", GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "NAMER")).ToString.Trim())
+        If GridDocCount = 0 Then LbNAMER.Text = "" Else LbNAMER.Text = GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "NAMER")).ToString.Trim()
 
         FillFieldsCurEM()
     End Sub
@@ -400,6 +401,7 @@ Public Class Frm4512U_ESKR_JOURNAL_DETAILS
     Private Sub FillFieldsCurEM()
         ' Reset first so that with no current row the paint handler skips repositioning.
         CurrentNPP_ID = 0
+        strFULLNAME_FILE_FROM_DB_TEMP = ""
         ' The upload path is cleared for each row shown, so a row with no stored receipt sends
         ' none instead of the receipt of the row shown before it.
         strFULLNAME_FILE_FOR_DB = ""
@@ -449,7 +451,7 @@ Public Class Frm4512U_ESKR_JOURNAL_DETAILS
                 Dim arrLastNumber As Long
                 Dim curStrFileExstract As String = ""
                 b = CType(DS.Tables(0).Rows(CurRowInDS(CType(GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "NPP_ID")), Integer)))("REPLY"), Byte())
-                arrLastNumber = UBound(b)
+                arrLastNumber = b.Length
 
                 curStrFileExstract = BCCAS.SpecialDirectory.CreateTempFile((GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "REPLY_FILENAME")).ToString))
 
@@ -457,9 +459,8 @@ Public Class Frm4512U_ESKR_JOURNAL_DETAILS
                 If curStrFileExstract.Length <> 0 Then
                     Dim fs As New System.IO.FileStream(curStrFileExstract, IO.FileMode.OpenOrCreate, IO.FileAccess.Write)
                     Try
-                        ' UBound(b) is one less than the array length, so one byte fewer than
-                        ' stored is written. A 101-byte blob saved by SaveEM comes back as the
-                        ' original 100 bytes.
+                        ' The whole blob is written: a 100-byte receipt saved by SaveEM comes
+                        ' back as the same 100 bytes.
                         fs.Write(b, 0, CType(arrLastNumber, Integer))
                     Catch ex As System.IO.IOException
                         Common.MsgError("Ошибка при записи файла на диск. " & vbNewLine & ex.Message & vbNewLine _
@@ -699,9 +700,8 @@ Public Class Frm4512U_ESKR_JOURNAL_DETAILS
                 Case 0
                     saveFlag_Update_OK = True
                     FillGrid(GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "NPP_ID")))
-                    ' This is cleared after the reload on purpose. The row no longer has a
-                    ' receipt, so FillFieldsCurEM leaves the old temp path in place, and without
-                    ' this the next save would upload that file again.
+                    ' The row no longer has a receipt, so FillFieldsCurEM has already cleared
+                    ' the path on the reload, and the next save does not upload that file again.
                     strFULLNAME_FILE_FOR_DB = ""
                     MsgBox("Изменения внесены в базу данных.", MsgBoxStyle.Information, "Удаление из базы данных файла с квитанцией из ФНС России")
                 Case 10
@@ -727,24 +727,23 @@ Public Class Frm4512U_ESKR_JOURNAL_DETAILS
         Dim ReturnValue As Integer
 
         Dim myArray(0) As Byte
-        Dim myStream As System.IO.Stream
+        Dim myStream As System.IO.Stream = Nothing
         Dim curStrFileForResend As String = ""
         If strFULLNAME_FILE_FOR_DB.Trim.Length > 0 Then
             curStrFileForResend = strFULLNAME_FILE_FOR_DB.Trim
-            myStream = New IO.FileStream(curStrFileForResend, IO.FileMode.OpenOrCreate, IO.FileAccess.Read)
-            ' ReDim to Length gives Length + 1 elements. A 100-byte file becomes a 101-byte array
-            ' whose last byte stays 0, and all 101 bytes go to @REPLY. A file of 2 GB or more
-            ' overflows the Integer cast, which runs before the Try.
-            ReDim myArray(CType(myStream.Length, Integer))
             Try
+                myStream = New IO.FileStream(curStrFileForResend, IO.FileMode.Open, IO.FileAccess.Read)
+                ' ReDim to Length - 1 gives Length elements, so a 100-byte file sends 100 bytes to
+                ' @REPLY. A file of 2 GB or more overflows the Integer cast.
+                ReDim myArray(CType(myStream.Length, Integer) - 1)
                 myStream.Read(myArray, 0, CType(myStream.Length, Integer))
-            Catch ex As System.IO.IOException
+            Catch ex As Exception
                 myArray = Nothing
                 Common.MsgError("Ошибка при чтении файла с квитанцией из ФНС:" & vbNewLine & curStrFileForResend & vbNewLine _
                     & ex.Message & vbNewLine & ex.Source.ToString, "Чтение файла с квитанцией из ФНС.")
                 Exit Sub
             Finally
-                myStream.Close()
+                If myStream IsNot Nothing Then myStream.Close()
             End Try
         End If
 
@@ -888,10 +887,10 @@ Public Class Frm4512U_ESKR_JOURNAL_DETAILS
     End Sub
 
     Private Sub MnuColorOff_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuColorOff.Click
-        ' Refresh repaints at once; FillGrid passes the flag to each column style on the next
-        ' reload.
+        ' The column styles take the switch at creation in FillGrid, so the grid is rebuilt on the
+        ' current message.
         Priz_Color = Not (Priz_Color)
-        GridDoc.Refresh()
+        FillGrid(CurrentNPP_ID)
     End Sub
 
     Private Sub MnuSaveStatusOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuSaveStatusOK.Click
@@ -982,7 +981,7 @@ Public Class Frm4512U_ESKR_JOURNAL_DETAILS
     Private Sub LblImageInDB_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles LblImageInDB.TextChanged
         If LblImageInDB.Text.Trim.Length > 0 Then
             btnShowReplyInDB.Enabled = True
-            btnDelReplyInDB.Enabled = True
+            btnDelReplyInDB.Enabled = Not BCCAS.Current.User.IsAUDIT
         Else
             btnShowReplyInDB.Enabled = False
             btnDelReplyInDB.Enabled = False

@@ -377,7 +377,8 @@ Public Class Jobs13_ListsTests
         ' The notice and the receipt are stored as they are on disk, with no byte added.
         Assert.Equal(Text.Encoding.ASCII.GetBytes("<UV/>"), CType(journal.Single(Function(r) CInt(r("FILE_ID")) = arjIDs(0))("REPLY"), Byte()))
         Assert.Equal(File.ReadAllBytes(receipt), CType(saved.Single(Function(r) CStr(r("N_PC")) = nPs)("REPLY"), Byte()))
-        ' An auditor moving to _001 (from _002) may open its stored notice, but not delete it.
+        ' An auditor moving to _001 (from _002) may open its stored notice, but not delete it; so too in its «Детализация»
+        ' the first UK's receipt (moving from the other's).
         Dim buttons As New List(Of String)
         main = MainWindow()
         Try
@@ -390,6 +391,15 @@ Public Class Jobs13_ListsTests
                                           f.GridDoc.CurrentRowIndex = rows.FindIndex(Function(r) CInt(r("FILE_ID")) = id)
                                       Next
                                       buttons.Add(f.btnShowReplyInDB.Enabled & "|" & f.btnDelReplyInDB.Enabled)
+                                      f.btnEdit.PerformClick()
+                                  End Sub).
+                              Answer(Of Frm4512U_ESKR_JOURNAL_DETAILS)(
+                                  Sub(f)
+                                      Dim rows = Field(Of DataSet)(f, "DS").Tables(0).Rows.Cast(Of DataRow).ToList()
+                                      For Each uk In {otherPs, nPs}
+                                          f.GridDoc.CurrentRowIndex = rows.FindIndex(Function(r) CStr(r("N_PC")) = uk)
+                                      Next
+                                      buttons.Add(f.btnShowReplyInDB.Enabled & "|" & f.btnDelReplyInDB.Enabled)
                                   End Sub)
                               Run(main, "mnuESKR_Journal_Click")
                           End Using
@@ -397,7 +407,7 @@ Public Class Jobs13_ListsTests
         Finally
             CloseMainWindow()
         End Try
-        Assert.Equal({"True|False"}, buttons)
+        Assert.Equal({"True|False", "True|False"}, buttons)
     End Sub
 
 End Class
