@@ -241,7 +241,7 @@ Public Class Frm4512U_ESKR_KVIT
             Dim NoSayAnymore As Boolean = False
 
             For Each fileToCheck In dirInfo.GetFiles()
-                If (fileToCheck.Name.ToString.Trim.Substring(0, 2) = "FS" Or fileToCheck.Name.ToString.Trim.Substring(0, 2) = "ES") And IsFormatKVIT(fileToCheck.Name.ToString.Trim, 38) Then
+                If IsFormatKVIT(fileToCheck.Name.ToString.Trim, 38) AndAlso (fileToCheck.Name.ToString.Trim.Substring(0, 2) = "FS" Or fileToCheck.Name.ToString.Trim.Substring(0, 2) = "ES") Then
                     ' Only receipts whose character 21 is "5" or "6" are kept. Characters 25-33,
                     ' with "_" turned into "/", must also equal gBankRegNumber. Other files are
                     ' skipped without a message.
@@ -853,7 +853,12 @@ Public Class Frm4512U_ESKR_KVIT
                 Exit Function
             End If
 
-            sFile = New FileStream(sPathToKVITOK.Trim(), FileMode.OpenOrCreate, FileAccess.Read)
+            Try
+                sFile = New FileStream(sPathToKVITOK.Trim(), FileMode.OpenOrCreate, FileAccess.Read)
+            Catch ex As Exception
+                MsgBox("Ошибка при чтении файла с квитанцией:" & vbNewLine & sPathToKVITOK.Trim & vbNewLine & ex.Message, MsgBoxStyle.Exclamation, "Чтение файла с квитанцией.")
+                Exit Function
+            End Try
             ' A zero-length file gives an empty array here.
             ReDim KVITOK(CInt(sFile.Length) - 1)
 
