@@ -177,7 +177,14 @@ Public Class Frm4512U_ESVT
         ' A nonzero result stops before the form is locked, so nothing is generated and no
         ' controls are disabled.
         If VK.MakeProtokol(sNameFileProtokol, iNFileProtokol) <> 0 Then Exit Sub
-        If MakeTitleProtokol(sNameFileProtokol, iNFileProtokol, sPathToXML) <> 0 Then Exit Sub
+        If MakeTitleProtokol(sNameFileProtokol, iNFileProtokol, sPathToXML) <> 0 Then
+            Try
+                FileClose(iNFileProtokol)
+                System.IO.File.Delete(sNameFileProtokol)
+            Catch ex As Exception
+            End Try
+            Exit Sub
+        End If
 
         SetFormDisabled()
 
@@ -633,7 +640,7 @@ Public Class Frm4512U_ESVT
     Private Sub GridDoc_CurrentCellChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GridDoc.CurrentCellChanged
 
         LbCount.Text = IIf(GridDocCount = 0, "0", (GridDoc.CurrentRowIndex + 1).ToString) & " / " & GridDocCount.ToString
-        LbToolBar.Text = IIf(GridDocCount = 0, "", GridDoc.Item(GridDoc.CurrentRowIndex, TSGrids.GetColNumberByName(ts, tsColumnsCount, "NAMER")).ToString.Trim)
+        LbToolBar.Text = If(GridDocCount = 0, "", GridDoc.Item(GridDoc.CurrentRowIndex, TSGrids.GetColNumberByName(ts, tsColumnsCount, "NAMER")).ToString.Trim)
 
     End Sub
 
