@@ -270,6 +270,8 @@ Public Class Frm4512U_ESVT_ARJ
                         Catch ex As Exception
                         End Try
                     End If
+                Else
+                    FileClose(iNFileProtokol)
                 End If
             End If
 
@@ -664,12 +666,13 @@ Public Class Frm4512U_ESVT_ARJ
         '
         Dim iCountPRUKEP As Integer = 0
         For i = 0 To DSXml.Tables(0).Rows.Count - 1
-            If DSXml.Tables(ts.MappingName.Trim.ToString).Rows(i).Item("PR_UKEP").ToString.Trim.Length > 0 Then
+            If DSXml.Tables(ts.MappingName.Trim.ToString).Rows(i).Item("SELECT_FLAG") = True AndAlso
+                    DSXml.Tables(ts.MappingName.Trim.ToString).Rows(i).Item("PR_UKEP").ToString.Trim.Length > 0 Then
                 iCountPRUKEP += 1
             End If
         Next
         ' Cancelling here also returns False before anything is written.
-        If iCountPRUKEP < DSXml.Tables(0).Rows.Count Then
+        If iCountPRUKEP < iCountSelectPS Then
             Beep()
             If MsgBox("Не все выбранные для архивации ЭСВТ подписаны УКЭП." & vbNewLine & vbNewLine &
                 "Продолжить выполнение операции ?" & vbNewLine, vbOKCancel + vbQuestion, Text) = vbCancel Then
