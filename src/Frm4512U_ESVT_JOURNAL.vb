@@ -433,6 +433,7 @@ Public Class Frm4512U_ESVT_JOURNAL
     Private Sub btnSelect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelect.Click
         btnEdit.Enabled = False
         btnDel.Enabled = False
+        btnSave.Enabled = False
         GridDoc.DataSource = Nothing
         GridDoc.TableStyles.Clear()
         GridDocCount = 0
@@ -522,6 +523,7 @@ Public Class Frm4512U_ESVT_JOURNAL
 
     Private Sub MnuColorOff_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuColorOff.Click
         Priz_Color = Not (Priz_Color)
+        FillGrid(CurrentFILE_ID, False)
         GridDoc.Refresh()
     End Sub
 
@@ -579,11 +581,10 @@ Public Class Frm4512U_ESVT_JOURNAL
             ' считывание файла с УВЕДОМЛЕНИЕМ в массив
             If strFULLNAME_FILE_FOR_DB.Trim.Length > 0 Then
                 Dim fsArcFile As New FileStream(strFULLNAME_FILE_FOR_DB.Trim, FileMode.OpenOrCreate, FileAccess.Read)
-                ' VB array bounds are upper bounds, so this holds one element more than the file:
-                ' a 100-byte file gives a 101-element array whose last byte stays 0. The read
-                ' below fills only the first Length bytes. FillFieldsCurFile writes back
-                ' UBound(buffer) bytes, so the two sizes must change together.
-                mREPLY = New Byte(CInt(fsArcFile.Length)) {}
+                ' VB array bounds are upper bounds, so the bound is Length - 1 and the array holds
+                ' exactly the file. FillFieldsCurFile writes back the whole buffer, so the two
+                ' sizes must change together.
+                mREPLY = New Byte(CInt(fsArcFile.Length) - 1) {}
                 Try
                     fsArcFile.Read(mREPLY, 0, CInt(fsArcFile.Length))
                 Catch er As IOException
@@ -610,7 +611,7 @@ Public Class Frm4512U_ESVT_JOURNAL
                 ' Assumes a current row exists. btnSave is enabled by FillGrid only when the grid
                 ' has rows.
                 cmd.Parameters.Add(New SqlParameter("@FILE_ID", CInt(GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "FILE_ID")))))
-                cmd.Parameters.Add(New SqlParameter("@PR_KVITOK", pPR_KVITOK))
+                cmd.Parameters.Add(New SqlParameter("@PR_KVITOK", IIf(pPR_KVITOK = "NULL", DBNull.Value, pPR_KVITOK)))
                 cmd.Parameters.Add(New SqlParameter("@PRIM", IIf(Me.tbPRIM.Text.Trim.Length = 0, DBNull.Value, Me.tbPRIM.Text.Trim)))
                 ' Empty dates are left out of the call rather than sent as NULL.
                 If tbDATE_O.Text.Trim.Length > 0 Then
@@ -660,7 +661,7 @@ Public Class Frm4512U_ESVT_JOURNAL
 
             CurrentFILE_ID = CInt(GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "FILE_ID")))
 
-            ' A NULL status leaves the combo unchanged.
+            ' A NULL status clears the combo.
             If Not IsDBNull(GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "PR_KVITOK"))) Then
                 Select Case GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "PR_KVITOK")).ToString
                     Case "0"
@@ -670,6 +671,8 @@ Public Class Frm4512U_ESVT_JOURNAL
                     Case "2"
                         cmbPR_KVITOK.SelectedIndex = 2
                 End Select
+            Else
+                cmbPR_KVITOK.SelectedIndex = -1
             End If
             If IsDBNull(GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "PRIM"))) Then
                 tbPRIM.Text = ""
@@ -707,9 +710,8 @@ Public Class Frm4512U_ESVT_JOURNAL
                 Dim size As Long
                 Dim stTempFile As String = ""
                 buffer = DS.Tables(0).Rows(CurRowInDS(CInt(GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "FILE_ID"))))).Item("REPLY")
-                ' UBound is one less than the element count. A 101-element buffer from Save4512U
-                ' writes 100 bytes, dropping the extra trailing element added when saving.
-                size = UBound(buffer)
+                ' The whole stored notice is written, as Save4512U stores exactly the file.
+                size = buffer.Length
 
                 ' An empty path from CreateTempFile skips the write and leaves both paths empty.
                 stTempFile = BCCAS.SpecialDirectory.CreateTempFile(GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "REPLY_FILENAME")).ToString)
