@@ -260,9 +260,9 @@ Public Class Frm4512U_ESVT_KVIT
                 ' nor 6 at position 21, and carry this bank's number at positions 25–33 with the
                 ' underscore at 29 read as "/". Because And binds tighter than AndAlso, the checks
                 ' at positions 21 and 25 run only after the length test has passed.
-                If (aFileInfo.Name.ToString.Trim.Substring(0, 2) = "FS" Or _
-                    aFileInfo.Name.ToString.Trim.Substring(0, 2) = "ES" Or _
-                    aFileInfo.Name.ToString.Trim.Substring(0, 2) = "NS") And _
+                If (aFileInfo.Name.ToString.Trim.StartsWith("FS", StringComparison.Ordinal) Or _
+                    aFileInfo.Name.ToString.Trim.StartsWith("ES", StringComparison.Ordinal) Or _
+                    aFileInfo.Name.ToString.Trim.StartsWith("NS", StringComparison.Ordinal)) And _
                     IsFormatKVIT(aFileInfo.Name.ToString.Trim, 38) = True AndAlso _
                     (aFileInfo.Name.ToString.Trim.Substring(21, 1) <> "5" And aFileInfo.Name.ToString.Trim.Substring(21, 1) <> "6" And _
                     aFileInfo.Name.ToString.Trim.Substring(25, 9).Replace("_", "/") = gBankRegNumber) Then
@@ -1016,9 +1016,9 @@ Public Class Frm4512U_ESVT_KVIT
                 Exit Function
             Else
                 fs = New FileStream(sPathToKVITOK.Trim, FileMode.OpenOrCreate, FileAccess.Read)
-                ' ReDim takes an upper bound, so a 1200-byte file gives a 1201-element array whose
-                ' last byte stays 0. That array is what is sent as @REPLY.
-                ReDim ByteArray(fs.Length)
+                ' ReDim takes an upper bound, so the bound is the length minus one and a 1200-byte
+                ' file gives a 1200-element array. That array is what is sent as @REPLY.
+                ReDim ByteArray(fs.Length - 1)
                 Try
                     fs.Read(ByteArray, 0, fs.Length)
                 Catch objException As IOException
@@ -1117,7 +1117,7 @@ Public Class Frm4512U_ESVT_KVIT
                 Exit Function
             Else
                 fs = New FileStream(sPathToKVITOK.Trim, FileMode.OpenOrCreate, FileAccess.Read)
-                ReDim ByteArray(fs.Length)
+                ReDim ByteArray(fs.Length - 1)
                 Try
                     fs.Read(ByteArray, 0, fs.Length)
                 Catch objException As IOException
@@ -1197,7 +1197,7 @@ Public Class Frm4512U_ESVT_KVIT
         chkSaveKvitok.Enabled = True
         GbUslOtbora.Enabled = True
         GbADDForce.Enabled = True
-        btnSaveKvitok.Enabled = True
+        btnSaveKvitok.Enabled = btnPrint.Enabled
         btnClose.Enabled = True
     End Sub
     Private Sub btnSelectAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelectAll.Click

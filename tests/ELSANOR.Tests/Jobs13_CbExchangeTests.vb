@@ -640,6 +640,7 @@ Public Class Jobs13_CbExchangeTests
                                              "<SIZE_ES>2048</SIZE_ES><OPER>" & oper & "</OPER><TEL_OPER>1</TEL_OPER></KVIT>", Text.Encoding.GetEncoding(1251))
                     End Sub
         write(receipt, "ЭСВТ не принято", "10:00:00", "11/12/2026 15:30:00", "ЦБ")
+        Dim refused = File.ReadAllBytes(receipt)
         write(fns, "ЭСВТ получено", "09:00:00", "12/12/2026 10:00:00", "ФНС")
         Dim line = Function(r As DataRow, status As String) String.Format("{0}|{1:dd.MM.yyyy HH:mm}|{2}", r("REPLY_FILENAME"), r("D_REPLY"), r(status))
         Dim fnsShown As String = Nothing, fnsLeft As String = Nothing, fnsListed As IEnumerable(Of String) = Nothing, waiting As Boolean = True
@@ -686,6 +687,7 @@ Public Class Jobs13_CbExchangeTests
         Dim messages = Rows(db.ConnectionString(), "U4512_ESVT_DETAILS_SELECT_BY_FILE_ID", "@FILE_ID", archive).Rows.Cast(Of DataRow).Where(Function(r) CStr(r("N_PC")) = nPs)
         Dim name = Path.GetFileName(receipt)
         Assert.Equal({name & "|11.12.2026 16:00|0", name & "|11.12.2026 15:30|1"}, messages.OrderBy(Function(r) CDate(r("D_ES"))).Select(Function(r) line(r, "STATUS_CHECK")))
+        Assert.Equal(refused, CType(messages.OrderBy(Function(r) CDate(r("D_ES"))).Last()("REPLY"), Byte()))
         Assert.Equal({Path.GetFileName(fns) & "|12.12.2026 10:00|Квитанция получена из ФНС России", "||"}, fnsListed)
         Assert.Equal("В базе данных есть файл с квитанцией из ФНС: " & Path.GetFileName(fns), fnsShown)
         Assert.Equal("|" & Format(Date.Today, "dd.MM.yyyy") & "|Пользователь|", fnsLeft)
