@@ -211,8 +211,8 @@ Partial Public Class Frm664
                 Exit Function
             End If
             ' A bare file name such as "F664.txt" has an empty directory part and is rejected
-            ' here, as is an empty path.
-            If Path.GetDirectoryName(tbPath.Text.Trim()).Trim.Length = 0 Then
+            ' here, as is an empty path. A drive root such as "C:\" has no parent and is taken as it is.
+            If If(Path.GetDirectoryName(tbPath.Text.Trim()), tbPath.Text).Trim.Length = 0 Then
                 Beep()
                 MsgBox("Укажите каталог файла электронного сообщения.", MsgBoxStyle.Exclamation, Me.Text)
                 tbPath.Focus()
@@ -382,7 +382,7 @@ Partial Public Class Frm664
                 tbPathXML_CB.Focus()
                 Exit Function
             End If
-            If Path.GetDirectoryName(tbPathXML_CB.Text.Trim()).Trim.Length = 0 Then
+            If If(Path.GetDirectoryName(tbPathXML_CB.Text.Trim()), tbPathXML_CB.Text).Trim.Length = 0 Then
                 Beep()
                 MsgBox("Укажите каталог XML файла электронного сообщения.", MsgBoxStyle.Exclamation, Me.Text)
                 tbPathXML_CB.Focus()
