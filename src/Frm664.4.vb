@@ -1025,7 +1025,7 @@ Partial Public Class Frm664
             Catch ex As Exception
                 Make_Report_664_5 = -66
                 Common.MsgError("Ошибка при выполнении хранимой процедуры F664_4_R6_EXPORT_KODOP." + vbCrLf + ex.ToString, Me.Text)
-                Exit Function
+                GoTo CloseFile
             End Try
 
             For k = 0 To ds_For_Edi_YL8_Table_4.Tables(0).Rows.Count - 1
@@ -1078,7 +1078,7 @@ Partial Public Class Frm664
             Catch ex As Exception
                 Make_Report_664_5 = -66
                 Common.MsgError("Ошибка при выполнении хранимой процедуры F664_4_R6_EXPORT_KODOP." + vbCrLf + ex.ToString, Me.Text)
-                Exit Function
+                GoTo CloseFile
             End Try
 
             For k = 0 To ds_For_Edi_YL9_Table_4.Tables(0).Rows.Count - 1
