@@ -97,6 +97,7 @@ Partial Public Class Frm664
             Empty_form = False
         End If
 
+        Try
         ES_Line = "pk" ' Константная часть
 
         ' Строка с начальным кодом
@@ -353,6 +354,10 @@ Partial Public Class Frm664
         '-- Конец файла
         sTitle = "UNT+" & (z + 1).ToString.Trim & "+" & ES_Line & ConvertDateToYYMMDD(gBaseDate) & "1" & tbBIK_OTPRAVITEL.Text.Trim.Substring(tbBIK_OTPRAVITEL.Text.Trim.Length - 5, 5) & "'"
         xmlfile.WriteLine(sTitle)
+        Catch exWrite As Exception
+            xmlfile.Close()
+            Throw
+        End Try
 
 ' Reached both after normal completion and on a procedure error, so the file is closed either way.
 Err_: ' Ошибка
@@ -399,7 +404,8 @@ Exit_:
             cmd.Connection.Open()
 
             RC = -999
-            RC = cmd.ExecuteScalar ' Выполняется только одна строка
+            Dim oRC As Object = cmd.ExecuteScalar ' Выполняется только одна строка
+            If oRC IsNot Nothing Then RC = oRC
 
             ' Codes 10-60 mean the delete from print tables R1-R6 failed. Codes 120-620 mean the
             ' insert into those tables failed.
