@@ -170,7 +170,7 @@ Partial Public Class Frm664
             ' контроль наличия остатков на начало отчётного периода
 
             If sYear.Length > 0 Then
-                sql = "EXECUTE F664_TUNER_CHECK_EXISTS  @BANK_ID = " & gBANK_ID & ",  @UID     = " & BCCAS.Current.User.UID & ", @YEAR    = @P_YEAR,  @MONTH   = @P_MONTH,  @N_DEC   = " & IIf(cmbDec.Text.Trim().Length > 0, "@P_N_DEC", "NULL") & ", " & " @RC      = 0"
+                sql = "EXECUTE F664_TUNER_CHECK_EXISTS  @BANK_ID = " & gBANK_ID & ",  @UID     = " & BCCAS.Current.User.UID & ", @YEAR    = @P_YEAR,  @MONTH   = @P_MONTH,  @N_DEC   = " & If(Not cmbDec Is Nothing AndAlso cmbDec.Text.Trim().Length > 0, "@P_N_DEC", "NULL") & ", " & " @RC      = 0"
             ElseIf D_BEG.Length > 0 Then
                 sql = "EXECUTE F664_PERIOD_TUNER_CHECK_EXISTS  @BANK_ID       = " & gBANK_ID & ",  @UID           = " & BCCAS.Current.User.UID & ", @PERIOD_BEG    = " & D_BEG & ",  @PERIOD_END    = " & D_END & ",  @RC            = 0"
             End If
@@ -205,7 +205,7 @@ Partial Public Class Frm664
 
             ' контроль остатков на отчётную дату и на отчётный период
             If sYear.Length > 0 Then
-                sql = "EXECUTE F664_TUNER_CHECK_NOT_EXISTS  @BANK_ID  = " & gBANK_ID & ",  @UID      = " & BCCAS.Current.User.UID & ", @YEAR     = @P_YEAR,  @MONTH    = @P_MONTH,  @N_DEC    = " & IIf(cmbDec.Text.Trim().Length > 0, "@P_N_DEC", "NULL")
+                sql = "EXECUTE F664_TUNER_CHECK_NOT_EXISTS  @BANK_ID  = " & gBANK_ID & ",  @UID      = " & BCCAS.Current.User.UID & ", @YEAR     = @P_YEAR,  @MONTH    = @P_MONTH,  @N_DEC    = " & If(Not cmbDec Is Nothing AndAlso cmbDec.Text.Trim().Length > 0, "@P_N_DEC", "NULL")
             Else
                 sql = "EXECUTE F664_PERIOD_TUNER_CHECK_NOT_EXISTS  @BANK_ID       = " & gBANK_ID & ",  @UID           = " & BCCAS.Current.User.UID & ", @PERIOD_BEG    = " & D_BEG & ",  @PERIOD_END    = " & D_END & ",  @RC            = 0"
             End If
@@ -255,6 +255,7 @@ Partial Public Class Frm664
         Catch exc As Exception
             MsgBox("Ошибка при контроле информации." & vbCrLf & exc.ToString)
             gConString.Close()
+            ErrorForEdit = True
         End Try
 
         Try
