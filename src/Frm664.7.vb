@@ -660,7 +660,8 @@ Partial Public Class Frm664
                 .CommandTimeout = gCommandTimeout
                 .Connection.Open()
                 Ret_Code = -999
-                Ret_Code = .ExecuteScalar
+                Dim oRet As Object = .ExecuteScalar
+                If oRet IsNot Nothing Then Ret_Code = CInt(oRet)
             End With
 
             ' Codes not listed, including 0, leave the result True.
