@@ -62,7 +62,8 @@ Partial Public Class Frm664
             myCommand.Connection.Open()
 
             myReturnN = -999
-            myReturnN = myCommand.ExecuteScalar()
+            Dim myScalar As Object = myCommand.ExecuteScalar()
+            If myScalar IsNot Nothing Then myReturnN = myScalar
 
             ' Each listed code names the table where the procedure failed. Any code not listed
             ' here leaves the function returning True with no message.
@@ -156,7 +157,8 @@ Partial Public Class Frm664
             myCommand.Connection.Open()
 
             myReturnN = -999
-            myReturnN = myCommand.ExecuteScalar()
+            Dim myScalar As Object = myCommand.ExecuteScalar()
+            If myScalar IsNot Nothing Then myReturnN = myScalar
 
             Select Case myReturnN
                 Case 0
@@ -263,7 +265,8 @@ Partial Public Class Frm664
             myCommand.Connection.Open()
 
             myReturnN = -999
-            myReturnN = myCommand.ExecuteScalar()
+            Dim myScalar As Object = myCommand.ExecuteScalar()
+            If myScalar IsNot Nothing Then myReturnN = myScalar
 
             Select Case myReturnN
                 Case 0
@@ -354,7 +357,8 @@ Partial Public Class Frm664
             myCommand.Connection.Open()
 
             myReturnN = -999
-            myReturnN = myCommand.ExecuteScalar()
+            Dim myScalar As Object = myCommand.ExecuteScalar()
+            If myScalar IsNot Nothing Then myReturnN = myScalar
 
             Select Case myReturnN
                 Case 0
@@ -473,7 +477,8 @@ Partial Public Class Frm664
             myCommand.Connection.Open()
 
             myReturnN = -999
-            myReturnN = myCommand.ExecuteScalar()
+            Dim myScalar As Object = myCommand.ExecuteScalar()
+            If myScalar IsNot Nothing Then myReturnN = myScalar
 
             Select Case myReturnN
                 Case 0
@@ -738,6 +743,7 @@ Partial Public Class Frm664
         FM.ShowDialog()
         ' An empty sDate leaves tbD_BEG as it was.
         Me.tbD_BEG.Text = IIf(FM.sDate.Trim.Length > 0, FM.sDate.Trim, Me.tbD_BEG.Text)
+        FM.Dispose()
     End Sub
 
 
