@@ -24,6 +24,7 @@ Partial Public Class Frm664
         ' An empty date from the dialog keeps the current end date, so closing the dialog without
         ' a choice changes nothing.
         tbD_END.Text = CStr(IIf(frmMonthDlg.sDate.Trim.Length > 0, frmMonthDlg.sDate.Trim, tbD_END.Text))
+        frmMonthDlg.Dispose()
     End Sub
 
     ''' <summary>
@@ -166,11 +167,10 @@ Partial Public Class Frm664
             .AddWithValue("@D_BEG", Convert_DDdotMMdotYYYY_To_Date(pPeriodBegin))
             .AddWithValue("@D_END", Convert_DDdotMMdotYYYY_To_Date(pPeriodEnd))
             .AddWithValue("@UID", BCCAS.Current.User.UID)
-            ' The signatory, preparer and phone values are bound here after
-            ' FormatApostropheForSQL.
-            .AddWithValue("@FIO1", FormatApostropheForSQL(cmbFIO_BOSS.Text.Trim))
-            .AddWithValue("@FIO2", FormatApostropheForSQL(cmbFIO_ISPOLNITEL.Text.Trim))
-            .AddWithValue("@TEL", FormatApostropheForSQL(tbTELEFON.Text.Trim))
+            ' The signatory, preparer and phone values are bound here as typed.
+            .AddWithValue("@FIO1", cmbFIO_BOSS.Text.Trim)
+            .AddWithValue("@FIO2", cmbFIO_ISPOLNITEL.Text.Trim)
+            .AddWithValue("@TEL", tbTELEFON.Text.Trim)
             .AddWithValue("@DATEO", tbDATA.Text.Trim)
             .Add("@RC", SqlDbType.Int).Direction = ParameterDirection.Output
         End With
@@ -316,6 +316,7 @@ Partial Public Class Frm664
             MakeXMLFileName()
         End If
 
+        frmPeriodSelect.Dispose()
         frmPeriodSelect = Nothing
     End Sub
 
