@@ -323,7 +323,7 @@ Public Class Frm664CalcAmountPrevMonth
             BtnCompare.Enabled = False
         End If
 
-        If Current.User.UID.ToString = FGrid(FGrid.CurrentRowIndex, GetColNumberByName(FTS_FIX, FTS_FIXColumnsCount, "UID")).ToString.Trim Then
+        If Not Current.User.IsAUDIT AndAlso Current.User.UID.ToString = FGrid(FGrid.CurrentRowIndex, GetColNumberByName(FTS_FIX, FTS_FIXColumnsCount, "UID")).ToString.Trim Then
             btnDel.Enabled = True
             btnDelAll.Enabled = True
         Else
@@ -486,6 +486,10 @@ Public Class Frm664CalcAmountPrevMonth
 
                 End If
             Next ii
+
+            If Not FillResult Then
+                Exit Function
+            End If
 
             CompareReports = CountPrevMonth()
 

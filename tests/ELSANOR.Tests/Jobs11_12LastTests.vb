@@ -70,6 +70,23 @@ Public Class Jobs11_12LastTests
             Assert.True(answers.Texts.Count = 1 AndAlso answers.Texts(0).Contains("Различий не найдено."), String.Join(" | ", answers.Texts))
         End Using
         Assert.Empty(Rows(db.ConnectionString(), "F664_4_COMPARE_RESULTS_SELECT", "@UID", uid).Rows)
+        ' An auditor (the user signed in with the auditor flag) has «Удалить» and «Удалить все» closed, also on a period he fixed.
+        Dim deletable As New List(Of Boolean)
+        main = MainWindow()
+        Try
+            AsAuditor(Sub()
+                          Using answers = New ModalAnswers().Answer(Of Frm664CalcAmountPrevMonth)(
+                              Sub(f)
+                                  f.Grid.CurrentRowIndex = CType(f.Grid.DataSource, DataSet).Tables("F664_FIX").Rows.Cast(Of DataRow)().ToList().FindIndex(Function(r) r("YEAR").ToString() = "2024" AndAlso r("MONTH").ToString() = "05")
+                                  deletable.AddRange({f.btnDel.Enabled, f.btnDelAll.Enabled})
+                              End Sub)
+                              Run(main, "mnu664Compare_Click")
+                          End Using
+                      End Sub)
+        Finally
+            CloseMainWindow()
+        End Try
+        Assert.Equal({False, False}, deletable)
         ' «Удалить» of the journal takes the fixed 05/2024 off the list, the other periods stay.
         Dim left As New List(Of String)
         main = MainWindow()
