@@ -106,6 +106,8 @@ Partial Public Class Frm664_PTK_PCD
 
           ' An empty currency result means the bank had no operations. The Rpr section then
           ' carries a pr00 = 0 line.
+          not_only_sing_999 = False
+          only_sing_999 = False
           If kodOP.Tables(0).Rows.Count = 0 Then
             not_only_sing_999 = True
           End If
