@@ -36,6 +36,7 @@ Public Class Frm664_PeriodTuner
     Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         Dim frm As New Frm664_PeriodTunerD(Action.Create, gridInfo)
         frm.ShowDialog()
+        frm.Dispose()
 
         ' Set whatever the dialog returns, so closing after an add always asks for confirmation.
         isSave = True
@@ -44,6 +45,7 @@ Public Class Frm664_PeriodTuner
     Private Sub btnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEdit.Click
         Dim frm As New Frm664_PeriodTunerD(Action.Edit, gridInfo)
         frm.ShowDialog()
+        frm.Dispose()
 
         isSave = True
     End Sub
@@ -59,7 +61,11 @@ Public Class Frm664_PeriodTuner
 
     Private Sub gridInfo_CurrentCellChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gridInfo.CurrentCellChanged
         ' Edit and Remove stay disabled until the grid has a current row.
-        If gridInfo.CurrentRow Is Nothing Then Return
+        If gridInfo.CurrentRow Is Nothing Then
+            btnEdit.Enabled = False
+            btnRemove.Enabled = False
+            Return
+        End If
         btnAdd.Enabled = True
         btnEdit.Enabled = gridInfo.RowCount > 0
         btnRemove.Enabled = gridInfo.RowCount > 0
@@ -87,6 +93,7 @@ Public Class Frm664_PeriodTuner
             .AddWithValue("@BANK_ID", BCCAS.Current.Bank.ID)
             .AddWithValue("@D_BEG", _D_BEG)
             .AddWithValue("@D_END", _D_END)
+            .Add("@ERR_MSG", SqlDbType.VarChar, 1000).Direction = ParameterDirection.Output
         End With
         Dim info As ExecuteInfo = Sql.ExecuteCommand(sCmd)
         If info.Status Then
@@ -142,10 +149,14 @@ Public Class Frm664_PeriodTuner
         frm.ShowDialog()
 
         ' An empty start date means no earlier period was chosen.
-        If frm.PERIOD_BEG.Trim().Length = 0 Then Return
+        If frm.PERIOD_BEG.Trim().Length = 0 Then
+            frm.Dispose()
+            Return
+        End If
 
         Dim pD_BEG As Date = Common.Convert_DDdotMMdotYYYY_To_Date(frm.PERIOD_BEG)
         Dim pD_END As Date = Common.Convert_DDdotMMdotYYYY_To_Date(frm.PERIOD_END)
+        frm.Dispose()
         Dim sCmd As SqlClient.SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.F664_PERIOD_TUNER_FILL_PREVIOUS", CommandType.StoredProcedure)
         With sCmd.Parameters
             .AddWithValue("@BANK_ID", BCCAS.Current.Bank.ID)
