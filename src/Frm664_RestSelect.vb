@@ -45,6 +45,7 @@ Public Class Frm664_RestSelect
     End Sub
 
     Private Sub gridPeriods_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles gridPeriods.CellDoubleClick
+        If e.RowIndex < 0 Then Exit Sub
         ' Set before Close so the period properties return this row afterwards.
         isSelect = True
         Me.Close()
