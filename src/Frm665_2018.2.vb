@@ -89,6 +89,7 @@ Partial Public Class Frm665_2018
         Catch ex As Exception
             ' A failed procedure call aborts the whole export. The later procedures are not run.
             [Error]("Ошибка при выполнении хранимой процедуры F665_3_SELECT_R1." & vbCrLf, ex, "")
+            sw.Close()
             Return ""
         End Try
 
@@ -102,6 +103,7 @@ Partial Public Class Frm665_2018
             Adapter.Fill(dsF665_2)
         Catch ex As Exception
             [Error]("Ошибка при выполнении хранимой процедуры F665_3_SELECT_R2." & vbCrLf, ex, "")
+            sw.Close()
             Return ""
         End Try
 
@@ -118,6 +120,7 @@ Partial Public Class Frm665_2018
             Adapter.Fill(dsF665_31_840)
         Catch ex As Exception
             [Error]("Ошибка при выполнении хранимой процедуры F665_3_SELECT_R3_1_BY_VAL." & vbCrLf, ex, "")
+            sw.Close()
             Return ""
         End Try
 
@@ -130,6 +133,7 @@ Partial Public Class Frm665_2018
             Adapter.Fill(dsF665_31_978)
         Catch ex As Exception
             [Error]("Ошибка при выполнении хранимой процедуры F665_3_SELECT_R3_1_BY_VAL." & vbCrLf, ex, "")
+            sw.Close()
             Return ""
         End Try
 
@@ -142,6 +146,7 @@ Partial Public Class Frm665_2018
             Adapter.Fill(dsF665_31_392)
         Catch ex As Exception
             [Error]("Ошибка при выполнении хранимой процедуры F665_3_SELECT_R3_1_BY_VAL." & vbCrLf, ex, "")
+            sw.Close()
             Return ""
         End Try
 
@@ -154,6 +159,7 @@ Partial Public Class Frm665_2018
             Adapter.Fill(dsF665_31_826)
         Catch ex As Exception
             [Error]("Ошибка при выполнении хранимой процедуры F665_3_SELECT_R3_1_BY_VAL." & vbCrLf, ex, "")
+            sw.Close()
             Return ""
         End Try
 
@@ -166,6 +172,7 @@ Partial Public Class Frm665_2018
             Adapter.Fill(dsF665_31_643)
         Catch ex As Exception
             [Error]("Ошибка при выполнении хранимой процедуры F665_3_SELECT_R3_1_BY_VAL." & vbCrLf, ex, "")
+            sw.Close()
             Return ""
         End Try
 
@@ -179,6 +186,7 @@ Partial Public Class Frm665_2018
             Adapter.Fill(dsF665_32_840)
         Catch ex As Exception
             [Error]("Ошибка при выполнении хранимой процедуры F665_3_SELECT_R3_2_BY_VAL." & vbCrLf, ex, "")
+            sw.Close()
             Return ""
         End Try
 
@@ -191,6 +199,7 @@ Partial Public Class Frm665_2018
             Adapter.Fill(dsF665_32_978)
         Catch ex As Exception
             [Error]("Ошибка при выполнении хранимой процедуры F665_3_SELECT_R3_2_BY_VAL." & vbCrLf, ex, "")
+            sw.Close()
             Return ""
         End Try
 
@@ -203,6 +212,7 @@ Partial Public Class Frm665_2018
             Adapter.Fill(dsF665_32_392)
         Catch ex As Exception
             [Error]("Ошибка при выполнении хранимой процедуры F665_3_SELECT_R3_2_BY_VAL." & vbCrLf, ex, "")
+            sw.Close()
             Return ""
         End Try
 
@@ -215,6 +225,7 @@ Partial Public Class Frm665_2018
             Adapter.Fill(dsF665_32_826)
         Catch ex As Exception
             [Error]("Ошибка при выполнении хранимой процедуры F665_3_SELECT_R3_2_BY_VAL." & vbCrLf, ex, "")
+            sw.Close()
             Return ""
         End Try
 
@@ -227,6 +238,7 @@ Partial Public Class Frm665_2018
             Adapter.Fill(dsF665_32_643)
         Catch ex As Exception
             [Error]("Ошибка при выполнении хранимой процедуры F665_3_SELECT_R3_2_BY_VAL." & vbCrLf, ex, "")
+            sw.Close()
             Return ""
         End Try
 
@@ -401,12 +413,12 @@ Partial Public Class Frm665_2018
             sStr = s & "3" & vbTab & "1" & vbTab & IIf(fl_F665_3, "0", "1") & vbTab & "$empty$"
             sw.WriteLine(sStr)
 
-            ' Rows 3, 3.1 and 3.2 all use fl_F665_3, the combined flag. If either subsection has
-            ' data, all three rows are marked "1".
-            sStr = s & "3.1" & vbTab & "1" & vbTab & IIf(fl_F665_3, "0", "1") & vbTab & "$empty$"
+            ' Row 3 uses fl_F665_3, the combined flag, while rows 3.1 and 3.2 use their own flags.
+            ' If either subsection has data, row 3 is marked "1".
+            sStr = s & "3.1" & vbTab & "1" & vbTab & IIf(fl_F665_31, "0", "1") & vbTab & "$empty$"
             sw.WriteLine(sStr)
 
-            sStr = s & "3.2" & vbTab & "1" & vbTab & IIf(fl_F665_3, "0", "1") & vbTab & "$empty$"
+            sStr = s & "3.2" & vbTab & "1" & vbTab & IIf(fl_F665_32, "0", "1") & vbTab & "$empty$"
             sw.WriteLine(sStr)
 
             'F665_1 ================================================================================
