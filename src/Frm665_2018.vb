@@ -196,7 +196,7 @@ Partial Public Class Frm665_2018
                 Case 25 : BCCAS.Message.Error("Ошибка добавления строки в таблицу F665_3_R1_1.", "")
                 Case 30 : BCCAS.Message.Error("Ошибка добавления строки в таблицу F665_3_R1_FIX.", "")
                 Case 35 : BCCAS.Message.Error("Ошибка добавления строки в таблицу F665_3_R1_1_FIX.", "")
-                Case Else : BCCAS.Message.Error("Необработанный код возврата при расчёте раздела 1 формы 0409665: " & ei.ReturnValue.ToString, "")
+                Case Else : BCCAS.Message.Error("Необработанный код возврата при расчёте раздела 1 формы 0409665: " & cmd.Parameters("@RC").Value.ToString, "")
             End Select
         Else
             BCCAS.Message.Error("Ошибка при выполнении расчёта раздела 1 формы 0409665.", ei.Error, "")
@@ -237,7 +237,7 @@ Partial Public Class Frm665_2018
                 Case 25 : BCCAS.Message.Error("Ошибка добавления строки в таблицу F665_3_R2_1.", "")
                 Case 30 : BCCAS.Message.Error("Ошибка добавления строки в таблицу F665_3_R2_FIX.", "")
                 Case 35 : BCCAS.Message.Error("Ошибка добавления строки в таблицу F665_3_R2_1_FIX.", "")
-                Case Else : BCCAS.Message.Error("Необработанный код возврата при расчёте раздела 2 формы 0409665: " & ei.ReturnValue.ToString, "")
+                Case Else : BCCAS.Message.Error("Необработанный код возврата при расчёте раздела 2 формы 0409665: " & cmd.Parameters("@RC").Value.ToString, "")
             End Select
         Else
             BCCAS.Message.Error("Ошибка при выполнении расчёта раздела 2 формы 0409665.", ei.Error, "")
@@ -277,7 +277,7 @@ Partial Public Class Frm665_2018
                 Case 25 : BCCAS.Message.Error("Ошибка добавления строки в таблицу F665_3_R3_2.", "")
                 Case 30 : BCCAS.Message.Error("Ошибка добавления информации в таблицу F665_3_R3_1_FIX.", "")
                 Case 35 : BCCAS.Message.Error("Ошибка добавления информации в таблицу F665_3_R3_2_FIX.", "")
-                Case Else : BCCAS.Message.Error("Необработанный код возврата при расчёте раздела 3 формы 0409665: " & ei.ReturnValue.ToString, "")
+                Case Else : BCCAS.Message.Error("Необработанный код возврата при расчёте раздела 3 формы 0409665: " & cmd.Parameters("@RC").Value.ToString, "")
             End Select
         Else
             BCCAS.Message.Error("Ошибка при выполнении расчёта раздела 3 формы 0409665.", ei.Error, "")
@@ -326,7 +326,7 @@ Partial Public Class Frm665_2018
                         Case 430 : BCCAS.Message.Error("Ошибка: в таблице F665_3_R4 нет записей для отчёта.", "")
                         Case -1 : BCCAS.Message.Error("Процедура F665_3_FILL_ALL_R_PRINT не выполнилась.", "")
 
-                        Case Else : BCCAS.Message.Error("Необработанный код возврата при формировании таблиц для печати формы 0409665: " & ei.ReturnValue.ToString, "")
+                        Case Else : BCCAS.Message.Error("Необработанный код возврата при формировании таблиц для печати формы 0409665: " & cmd.Parameters("@RC").Value.ToString, "")
                     End Select
             End Select
         Else
