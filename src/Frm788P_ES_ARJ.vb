@@ -178,6 +178,7 @@ Public Class Frm788P_ES_ARJ
 
         rc = MakeTitleProtokol(StrNameFileProtokol, InN_File, sFullPathToARJ)
         If rc <> 0 Then
+            FileClose(InN_File)
             Exit Sub
         End If
 
@@ -323,6 +324,7 @@ Public Class Frm788P_ES_ARJ
                    MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation,
                    "Сообщение об ошибке")
             Print(iNFileProtokol, "Ошибка создания подкаталога " & sFolderARJTempFiles & " в каталоге временных файлов. Архивный файл не сформирован." & Chr(13) & Chr(10))
+            DeleteTempFolders(sFullPathFolderWorkFiles)
             Exit Function
         End If
 
@@ -364,6 +366,7 @@ Public Class Frm788P_ES_ARJ
                 LbToolBar.Text = sTimeText
                 System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
                 Print(iNFileProtokol, "Не найден файл " & StrNameFileIn & " в каталоге " & Me.TbFilePathToEM.Text.Trim & ". Архивный файл не сформирован." & Chr(13) & Chr(10))
+                DeleteTempFolders(sFullPathFolderWorkFiles, sFullPathFolderARJTempFiles)
                 Exit Function
             End If
 
@@ -395,6 +398,7 @@ Public Class Frm788P_ES_ARJ
                 LbToolBar.Text = sTimeText
                 System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
                 Print(iNFileProtokol, "Ошибка копирования файла " & StrNameFileIn & " из каталога " & Me.TbFilePathToEM.Text.Trim & " в каталог " & sFullPathFolderWorkFiles & ". Архивный файл не сформирован." & Chr(13) & Chr(10))
+                DeleteTempFolders(sFullPathFolderWorkFiles, sFullPathFolderARJTempFiles)
                 Exit Function
             End Try
 
@@ -409,6 +413,7 @@ Public Class Frm788P_ES_ARJ
                     LbToolBar.Text = sTimeText
                     System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
                     Print(iNFileProtokol, "Ошибка копирования файла " & myUkepFileName & " из каталога " & Me.TbFilePathToEM.Text.Trim & " в каталог " & sFullPathFolderWorkFiles & ". Архивный файл не сформирован." & Chr(13) & Chr(10))
+                    DeleteTempFolders(sFullPathFolderWorkFiles, sFullPathFolderARJTempFiles)
                     Exit Function
                 End Try
             End If
@@ -471,6 +476,7 @@ Public Class Frm788P_ES_ARJ
             LbToolBar.Text = sTimeText
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
             Print(iNFileProtokol, "Ошибка добавления файлов в архив " & strFileARJTempFullName & ". Архивный файл не сформирован." & Chr(13) & Chr(10))
+            DeleteTempFolders(sFullPathFolderWorkFiles, sFullPathFolderARJTempFiles)
             Exit Function
         End If
 
@@ -526,6 +532,7 @@ Public Class Frm788P_ES_ARJ
                 LbToolBar.Text = sTimeText
                 System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
                 Print(iNFileProtokol, "Ошибка копирования файла " & strfinalArchiveName & " из каталога " & sFullPathFolderARJTempFiles & " в каталог " & sFullPathToARJ & ". Архивный файл не сформирован." & Chr(13) & Chr(10))
+                DeleteTempFolders(sFullPathFolderWorkFiles, sFullPathFolderARJTempFiles)
                 Exit Function
             End Try
 
@@ -547,6 +554,7 @@ Public Class Frm788P_ES_ARJ
             LbToolBar.Text = sTimeText
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
             Print(iNFileProtokol, "Ошибка при преобразовании архивного файла " & ControlChars.NewLine & LstFnames(k) & ControlChars.NewLine & " в файл " & ControlChars.NewLine & strfinalArchivePathFile & ControlChars.NewLine & ". Архивный файл не сформирован." & Chr(13) & Chr(10))
+            DeleteTempFolders(sFullPathFolderWorkFiles, sFullPathFolderARJTempFiles)
             Exit Function
         End If
 
@@ -594,6 +602,7 @@ Public Class Frm788P_ES_ARJ
                             If IsFileES(myFileInfo) Then
                                 If Not AddDetailsArchive(aNameFileArc(k), myFileInfo, intMsgError, strMsgError) Then
                                     Print(iNFileProtokol, strMsgError & Chr(13) & Chr(10))
+                                    Exit For
                                 End If
                             End If
 
@@ -634,6 +643,17 @@ Public Class Frm788P_ES_ARJ
         MakeFileARJ = True
 
     End Function
+
+    Private Sub DeleteTempFolders(ByVal ParamArray aFolders() As String)
+        For Each sFolder As String In aFolders
+            Try
+                If System.IO.Directory.Exists(sFolder) Then
+                    My.Computer.FileSystem.DeleteDirectory(sFolder, FileIO.DeleteDirectoryOption.DeleteAllContents)
+                End If
+            Catch ex As Exception
+            End Try
+        Next
+    End Sub
 
     ''' <summary>
     ''' On failure it shows the error, returns False and leaves pSize as it was.
@@ -783,12 +803,12 @@ Public Class Frm788P_ES_ARJ
 
         CountFlagSelect = 0
         For i = 0 To (DSXml.Tables(0).Rows.Count - 1)
-            If DSXml.Tables(0).Rows(i).Item("PR_UKEP").ToString.Trim.Length > 0 Then
+            If CBool(DSXml.Tables(0).Rows(i).Item("SELECT_FLAG")) AndAlso DSXml.Tables(0).Rows(i).Item("PR_UKEP").ToString.Trim.Length = 0 Then
                 CountFlagSelect = CountFlagSelect + 1
             End If
         Next
 
-        If CountFlagSelect < DSXml.Tables(0).Rows.Count Then
+        If CountFlagSelect > 0 Then
             Beep()
             ' OK goes on with unsigned messages; Cancel stops the run.
             If MsgBox("Не все выбранные для архивации ЭС подписаны УКЭП." & ControlChars.NewLine & ControlChars.NewLine & _
@@ -922,8 +942,9 @@ Public Class Frm788P_ES_ARJ
             ' and has exactly one dot. Its extension must also differ from gExpUKEP, compared
             ' case-insensitively.
             If myFileInfo.Name.ToString.Trim.Length = 32 Then
-                If myFileInfo.Name.ToString.Trim.Substring(0, 5) = "NALKO" And _
-                    (myFileInfo.Name.Remove(0, myFileInfo.Name.LastIndexOf(".")).ToUpper <> ("." & gExpUKEP.ToUpper)) And _
+                If myFileInfo.Name.ToString.Trim.Substring(0, 5) = "NALKO" AndAlso _
+                    myFileInfo.Name.LastIndexOf(".") >= 0 AndAlso _
+                    (myFileInfo.Name.Remove(0, myFileInfo.Name.LastIndexOf(".")).ToUpper <> ("." & gExpUKEP.ToUpper)) AndAlso _
                     (myFileInfo.Name.IndexOf(".") = myFileInfo.Name.LastIndexOf(".")) Then
 
                     iRow = iRow + 1
@@ -1106,13 +1127,14 @@ Public Class Frm788P_ES_ARJ
 
             ' A match has the same name up to the first dot, a remainder after it that differs
             ' from the message's extension, and gExpUKEP as its last extension. For a message
-            ' "N.ext", the file "N.ext.<gExpUKEP>" matches but "N.ext" itself does not. Every file
-            ' name in the folder needs a dot here, since IndexOf returns -1 otherwise and Remove
-            ' throws.
-            If (myUKEPFileInfo.Name.Remove(myUKEPFileInfo.Name.IndexOf("."), myUKEPFileInfo.Name.Length - myUKEPFileInfo.Name.IndexOf(".")) = _
+            ' "N.ext", the file "N.ext.<gExpUKEP>" matches but "N.ext" itself does not. File
+            ' names without a dot are skipped, since IndexOf would return -1 and Remove would
+            ' throw.
+            If myUKEPFileInfo.Name.IndexOf(".") >= 0 AndAlso _
+               (myUKEPFileInfo.Name.Remove(myUKEPFileInfo.Name.IndexOf("."), myUKEPFileInfo.Name.Length - myUKEPFileInfo.Name.IndexOf(".")) = _
                 aFileES.Name.Remove(aFileES.Name.IndexOf("."), aFileES.Name.Length - aFileES.Name.IndexOf("."))) _
-                                                            And _
-               (myUKEPFileInfo.Name.Remove(0, myUKEPFileInfo.Name.IndexOf(".")) <> aFileES.Extension) And _
+                                                            AndAlso _
+               (myUKEPFileInfo.Name.Remove(0, myUKEPFileInfo.Name.IndexOf(".")) <> aFileES.Extension) AndAlso _
                (myUKEPFileInfo.Name.Remove(0, myUKEPFileInfo.Name.LastIndexOf(".")).ToUpper = "." & gExpUKEP.ToUpper) Then
                 FileUKEP = myUKEPFileInfo.Name
                 CheckExistUKEP = True
@@ -1467,7 +1489,10 @@ Public Class Frm788P_ES_ARJ
             End Try
         End If
 
-        VK.AddFileToArjArchive(sFullPathARJ, Me.TbFilePathToEM.Text.Trim & "\" & sNameFileES, 5000)
+        If Not VK.AddFileToArjArchive(sFullPathARJ, Me.TbFilePathToEM.Text.Trim & "\" & sNameFileES, 5000) Then
+            MsgError("Ошибка при упаковке файла " & Me.TbFilePathToEM.Text.Trim & "\" & sNameFileES, Me.Text)
+            Return (False)
+        End If
 
         Try
             Kill(Me.TbFilePathToEM.Text.Trim & "\" & sNameFileES)
