@@ -686,6 +686,10 @@ Public Class Frm788P_ES_ARJ_KVIT
             CheckFillCurRow = False
             Msg = Msg & "- Наименование архивного файла" & Chr(13) & Chr(10)
         End If
+        If GridDoc(CurRow, GetColNumberByName(ts, tsColumnsCount, "STATUS_CHECK")).ToString().Trim().Length = 0 Then
+            CheckFillCurRow = False
+            Msg = Msg & "- Статус архивного файла" & Chr(13) & Chr(10)
+        End If
         If GridDoc(CurRow, GetColNumberByName(ts, tsColumnsCount, "DATE_ARH")).ToString().Trim().Length = 0 Then
             CheckFillCurRow = False
             Msg = Msg & "- Дата формирования архивного файла" & Chr(13) & Chr(10)
@@ -892,18 +896,19 @@ Public Class Frm788P_ES_ARJ_KVIT
 
             ' The whole file is read into memory. CInt limits the length to Integer range, and an
             ' empty file gives a zero-length buffer.
-            Dim fsFrom As New FileStream(sPathToKVITOK.Trim(), FileMode.OpenOrCreate, FileAccess.Read)
-            ReDim vFileContents(0 To CInt(fsFrom.Length) - 1)
+            Dim fsFrom As FileStream = Nothing
             Try
+                fsFrom = New FileStream(sPathToKVITOK.Trim(), FileMode.OpenOrCreate, FileAccess.Read)
+                ReDim vFileContents(0 To CInt(fsFrom.Length) - 1)
                 fsFrom.Read(vFileContents, 0, CInt(fsFrom.Length))
-            Catch ex As IOException
+            Catch ex As Exception
                 vFileContents = Nothing
                 MsgBox("Ошибка при чтении файла с уведомлением:" & Chr(13) & Chr(10) & _
                     sPathToKVITOK.Trim() & Chr(13) & Chr(10) & ex.Message & Chr(13) & Chr(10) & ex.Source.ToString(), _
                     MsgBoxStyle.Exclamation, "Чтение файла с уведомлением.")
                 Exit Function
             Finally
-                fsFrom.Close()
+                If fsFrom IsNot Nothing Then fsFrom.Close()
             End Try
         End If
 
@@ -981,7 +986,7 @@ Public Class Frm788P_ES_ARJ_KVIT
         chkSaveKvitok.Enabled = True
         GbUslOtbora.Enabled = True
         GbADDForce.Enabled = True
-        btnSaveKvitok.Enabled = True
+        btnSaveKvitok.Enabled = GridDocCount > 0 AndAlso Not Current.User.IsAUDIT
         btnClose.Enabled = True
     End Sub
 
@@ -1134,6 +1139,10 @@ Public Class Frm788P_ES_ARJ_KVIT
     Private Sub MnuColorOff_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuColorOff.Click
         ' Flips Priz_Color and repaints the grid.
         Priz_Color = Not Priz_Color
+        ' The column styles keep the flag they were built with, so each gets the new one.
+        For Each cs As DataGridColumnStyle In ts.GridColumnStyles
+            If TypeOf cs Is ClsStyle4512U_UV Then CType(cs, ClsStyle4512U_UV).Style4512U_UV("STATUS_CHECK", GridDoc, Priz_Color)
+        Next
         GridDoc.Refresh()
     End Sub
 
