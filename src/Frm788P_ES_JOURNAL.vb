@@ -426,6 +426,7 @@ Public Class Frm788P_ES_JOURNAL
     Private Sub btnSelect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelect.Click
         btnEdit.Enabled = False
         btnDel.Enabled = False
+        btnSave.Enabled = False
         GridDoc.DataSource = Nothing
         GridDoc.TableStyles.Clear()
         GridDocCount = 0
@@ -531,10 +532,11 @@ Public Class Frm788P_ES_JOURNAL
     End Sub
 
     ''' <summary>
-    ''' The grid is redrawn so the changed colour flag takes effect.
+    ''' The grid is rebuilt and redrawn so the changed colour flag takes effect.
     ''' </summary>
     Private Sub MnuColorOff_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuColorOff.Click
         Priz_Color = Not Priz_Color
+        FillGrid(CurrentFILE_ID, False)
         GridDoc.Refresh()
     End Sub
 
@@ -596,7 +598,7 @@ Public Class Frm788P_ES_JOURNAL
         ' @REPLY_FILENAME or @REPLY parameter is sent.
         If strFULLNAME_FILE_FOR_DB.Trim.Length > 0 Then 'файл с уведомлением задан
             Dim r As FileStream = New FileStream(strFULLNAME_FILE_FOR_DB.Trim, FileMode.OpenOrCreate, FileAccess.Read)
-            buf = New Byte(CInt(r.Length)) {}
+            buf = New Byte(CInt(r.Length) - 1) {}
             Try
                 r.Read(buf, 0, CInt(r.Length))
             Catch ex As IO.IOException
@@ -719,7 +721,7 @@ Public Class Frm788P_ES_JOURNAL
             If Not IsDBNull(DS.Tables(0).Rows(CurRowInDS(CInt(GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "FILE_ID"))))).Item("REPLY")) Then
                 Dim tempString As String = ""
                 Dim tempBINARY() As Byte = CType(DS.Tables(0).Rows(CurRowInDS(CInt(GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "FILE_ID"))))).Item("REPLY"), Byte())
-                Dim Index As Long = UBound(tempBINARY)
+                Dim Index As Long = tempBINARY.Length
                 ' The temp file takes the stored REPLY_FILENAME. An empty path from CreateTempFile
                 ' skips writing, so there is nothing to view from the database.
                 tempString = BCCAS.SpecialDirectory.CreateTempFile(GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "REPLY_FILENAME")).ToString)
@@ -1186,12 +1188,12 @@ Public Class Frm788P_ES_JOURNAL
 
     ''' <summary>
     ''' The label text decides both buttons: they are enabled exactly when FillFieldsCurFile has
-    ''' found a stored notice for the current row.
+    ''' found a stored notice for the current row; audit users never get delete.
     ''' </summary>
     Private Sub LblImageInDB_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LblImageInDB.TextChanged
         If LblImageInDB.Text.Trim.Length > 0 Then
             btnShowReplyInDB.Enabled = True
-            btnDelReplyInDB.Enabled = True
+            btnDelReplyInDB.Enabled = Not BCCAS.Current.User.IsAUDIT
         Else
             btnShowReplyInDB.Enabled = False
             btnDelReplyInDB.Enabled = False

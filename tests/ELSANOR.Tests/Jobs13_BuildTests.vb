@@ -349,7 +349,7 @@ Public Class Jobs13_BuildTests
         Dim notepads = Running("notepad.exe")
         Dim main = MainWindow()
         Dim kept = {Common.gPathToES788P_KA_Secret, Common.gPathToES788P_ARJ, Common.gPathProtokol, gPathTemp, Common.gPathToES788P_KVIT}
-        Dim shownRow As String = Nothing, stored As String = Nothing, writtenBack As Byte() = Nothing
+        Dim shownRow As String = Nothing, stored As String = Nothing, writtenBack As Byte() = Nothing, storedNotice As Byte() = Nothing
         Dim counts As String = Nothing, status As String = Nothing, noticeShown As String = Nothing, left As Object() = Nothing, cleared As Object() = Nothing, stamped As String = Nothing
         Dim notice = Path.Combine(NewFolder(), "UVARH" & message)
         File.WriteAllText(notice, "<UV/>")
@@ -392,6 +392,8 @@ Public Class Jobs13_BuildTests
                         Dim row = DsRows(f).Single(Function(r) CStr(r("ARJ_FILENAME")) = arj)
                         counts = String.Join("/", {"COUNT_ES", "COUNT_ES_SEND", "COUNT_ES_ACSEPT", "COUNT_ES_ERROR"}.Select(Function(c) row(c).ToString()))
                         stamped = String.Format("{0:dd.MM.yyyy}|{1}", row("DKOR"), row("UID_NAME"))
+                        f.btnSave.PerformClick()
+                        storedNotice = CType(DsRows(f).Single(Function(r) CStr(r("ARJ_FILENAME")) = arj)("REPLY"), Byte())
                         f.btnEdit.PerformClick()
                         noticeShown = f.LblImageInDB.Text
                         f.btnDelReplyInDB.PerformClick()
@@ -421,6 +423,8 @@ Public Class Jobs13_BuildTests
         Assert.Equal("В базе данных есть файл с Квитанцией: " & Path.GetFileName(receipt), stored)
         ' The window writes back one byte fewer than it holds (the closing zero its own Save adds).
         Assert.Equal(receiptBytes.Take(receiptBytes.Length - 1), writtenBack)
+        ' Saved twice, the second time from the temp copy of the stored notice, the notice stays as the file was.
+        Assert.Equal(File.ReadAllBytes(notice), storedNotice)
         Assert.Equal("1/0/1/0", counts)
         ' The correction is stamped: «Дата корректировки» today, by the user.
         Assert.Equal(Format(Date.Today, "dd.MM.yyyy") & "|Пользователь", stamped)
