@@ -1028,7 +1028,7 @@ Public Class Frm788P_ES_KVIT
         GbUslOtbora.Enabled = True
         GbADDForce.Enabled = True
 
-        btnSaveKvitok.Enabled = True
+        btnSaveKvitok.Enabled = GridDocCount > 0 AndAlso Not Current.User.IsAUDIT
         btnClose.Enabled = True
     End Sub
 
@@ -1170,6 +1170,10 @@ Public Class Frm788P_ES_KVIT
     ''' </summary>
     Private Sub MnuColorOff_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuColorOff.Click
         Priz_Color = Not Priz_Color
+        ' The column styles keep the flag they were built with, so each gets the new one.
+        For Each cs As DataGridColumnStyle In ts.GridColumnStyles
+            If TypeOf cs Is ClsStyle4512U_KVIT Then CType(cs, ClsStyle4512U_KVIT).Style4512U_KVIT("STATUS_CHECK", GridDoc, Priz_Color, "")
+        Next
         GridDoc.Refresh()
     End Sub
 
