@@ -600,12 +600,15 @@ ExitSub:
 
         LbCount.Text = IIf(GridDocCount = 0, "0", (GridDoc.CurrentRowIndex + 1).ToString) & " / " & GridDocCount.ToString
 
-        LbToolBar.Text = IIf(GridDocCount = 0, _
-                             "", _
-                             GridDoc(GridDoc.CurrentRowIndex, _
-                             GetColNumberByName(ts, _
-                             tsColumnsCount, _
-                             "NAMER")).ToString.Trim)
+        LbToolBar.Text = ""
+        If GridDocCount > 0 AndAlso GridDoc.CurrentRowIndex >= 0 AndAlso GridDoc.CurrentRowIndex < GridDocCount Then
+            LbToolBar.Text = IIf(GridDocCount = 0, _
+                                 "", _
+                                 GridDoc(GridDoc.CurrentRowIndex, _
+                                 GetColNumberByName(ts, _
+                                 tsColumnsCount, _
+                                 "NAMER")).ToString.Trim)
+        End If
     End Sub
 
     Private Sub GridDoc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GridDoc.Click
