@@ -201,6 +201,7 @@ Public Class Frm788P_ZAPROS_ARJ
 
         iResult = MakeTitleProtokol(strNameFileProtokol, iNFileProtokol, sFullPathToARJArchive)
         If iResult <> 0 Then
+            FileClose(iNFileProtokol)
             Exit Sub
         End If
 
@@ -389,6 +390,7 @@ Public Class Frm788P_ZAPROS_ARJ
                 Print(iNFileProtokol, "Не найден файл " & sZAPROS _
                     & " в каталоге " & TbFilePathToEM.Text.Trim & _
                     ". Архивный файл не сформирован." & ControlChars.CrLf)
+                DeleteTempFolders(sTempPath4ZAPROSARH, sTempPath4ARHARJ)
                 Exit Function
             End If
 
@@ -414,6 +416,7 @@ Public Class Frm788P_ZAPROS_ARJ
                     " в каталог " & sTempPath4ZAPROSARH & _
                     ". Архивный файл не сформирован." & ControlChars.CrLf)
 
+                DeleteTempFolders(sTempPath4ZAPROSARH, sTempPath4ARHARJ)
                 Exit Function
             End Try
         Next
@@ -470,6 +473,7 @@ Public Class Frm788P_ZAPROS_ARJ
             LbToolBar.Text = sLbToolBarText
             System.Windows.Forms.Cursor.Current = Cursors.Default
             Print(iNFileProtokol, "Ошибка добавления файлов в архив " & sArchiveTemp & ". Архивный файл не сформирован." & ControlChars.CrLf)
+            DeleteTempFolders(sTempPath4ZAPROSARH, sTempPath4ARHARJ)
             Exit Function
         End If
 
@@ -532,6 +536,7 @@ Public Class Frm788P_ZAPROS_ARJ
                     " в каталог " & sFullPathToARJ & _
                     ". Архивный файл не сформирован." & ControlChars.CrLf)
 
+                DeleteTempFolders(sTempPath4ZAPROSARH, sTempPath4ARHARJ)
                 Exit Function
             End Try
 
@@ -555,6 +560,7 @@ Public Class Frm788P_ZAPROS_ARJ
             LbToolBar.Text = sLbToolBarText
             System.Windows.Forms.Cursor.Current = Cursors.Default
             Print(iNFileProtokol, "Ошибка при преобразовании архивного файла " + vbCrLf + myFileList(intI) + vbCrLf + " в файл " + vbCrLf + arjFINALFullP + vbCrLf + ". Архивный файл не сформирован." & ControlChars.CrLf)
+            DeleteTempFolders(sTempPath4ZAPROSARH, sTempPath4ARHARJ)
             Exit Function
         End If
 
@@ -598,6 +604,7 @@ Public Class Frm788P_ZAPROS_ARJ
                             If IsFileQUERY(myFileinfo) Then
                                 If AddDetailsArchive(aNameFileArc(intJ), myFileinfo, intFILE_ID, strMsgError) = False Then
                                     Print(iNFileProtokol, strMsgError & ControlChars.CrLf)
+                                    Exit For
                                 End If
                             End If
                         Next
@@ -628,6 +635,17 @@ Public Class Frm788P_ZAPROS_ARJ
         MakeFileARJ = True
 
     End Function
+
+    Private Sub DeleteTempFolders(ByVal sPath1 As String, ByVal sPath2 As String)
+        Try
+            My.Computer.FileSystem.DeleteDirectory(sPath1, FileIO.DeleteDirectoryOption.DeleteAllContents)
+        Catch ex As Exception
+        End Try
+        Try
+            My.Computer.FileSystem.DeleteDirectory(sPath2, FileIO.DeleteDirectoryOption.DeleteAllContents)
+        Catch ex As Exception
+        End Try
+    End Sub
 
     ''' <summary>
     ''' Returns False after showing the error, and pSize is then left as passed in.
@@ -1159,6 +1177,7 @@ Public Class Frm788P_ZAPROS_ARJ
                             & TbFilePathToEM.Text.Trim & "\" & myFileInfo.Name & vbCrLf & vbCrLf _
                             & "Внимание !" & vbCrLf _
                             & "Информация о данном архивном файле будет отсутствовать в Журнале регистрации архивных файлов."
+            DeleteNUM_F(intFILE_ID)
             MsgError(strMsgError, Me.Text)
             Exit Function
         End Try
