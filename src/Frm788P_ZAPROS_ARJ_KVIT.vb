@@ -601,7 +601,7 @@ Public Class Frm788P_ZAPROS_ARJ_KVIT
     End Sub
     ''' <summary>
     ''' Msg is ByRef and gets one line appended per missing field; the result is True only when all
-    ''' five required fields are filled.
+    ''' six required fields are filled.
     ''' </summary>
     Private Function CheckFillCurRow(ByVal CurRow As Integer, ByRef Msg As String) As Boolean
         CheckFillCurRow = True
@@ -624,6 +624,10 @@ Public Class Frm788P_ZAPROS_ARJ_KVIT
         If GridDoc(CurRow, getColNumberByName(ts, tsColumnsCount, "SIZE_ARH")).ToString.Trim.Length = 0 Then
             CheckFillCurRow = False
             Msg += "- Размер архивного файла в байтах" + vbNewLine
+        End If
+        If GridDoc(CurRow, getColNumberByName(ts, tsColumnsCount, "STATUS_CHECK")).ToString.Trim.Length = 0 Then
+            CheckFillCurRow = False
+            Msg += "- Статус архивного файла" + vbNewLine
         End If
     End Function
 
@@ -800,7 +804,7 @@ Public Class Frm788P_ZAPROS_ARJ_KVIT
                 Exit Function
             End If
             Dim finfo As New System.IO.FileStream(sPathToKVITOK.Trim, IO.FileMode.OpenOrCreate, IO.FileAccess.Read)
-            ReDim FileCont(finfo.Length)
+            ReDim FileCont(finfo.Length - 1)
             Try
                 ' Read data from the file into the byte array.
                 finfo.Read(FileCont, 0, finfo.Length)
@@ -887,7 +891,7 @@ Public Class Frm788P_ZAPROS_ARJ_KVIT
         chkSaveKvitok.Enabled = True
         GbUslOtbora.Enabled = True
         GbADDForce.Enabled = True
-        btnSaveKvitok.Enabled = True
+        btnSaveKvitok.Enabled = GridDocCount > 0 AndAlso Not BCCAS.Current.User.IsAUDIT
         btnClose.Enabled = True
     End Sub
 
@@ -1023,6 +1027,10 @@ Public Class Frm788P_ZAPROS_ARJ_KVIT
         ' Toggles colour support and repaints the grid; the menu text switches to "Включить" while
         ' it is off.
         Priz_Color = Not Priz_Color
+        ' The column styles keep the flag they were built with, so each gets the new one.
+        For Each cs As DataGridColumnStyle In ts.GridColumnStyles
+            If TypeOf cs Is ClsStyle4512U_UV Then CType(cs, ClsStyle4512U_UV).Style4512U_UV("STATUS_CHECK", GridDoc, Priz_Color)
+        Next
         GridDoc.Refresh()
     End Sub
 
