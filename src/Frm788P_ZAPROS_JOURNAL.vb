@@ -641,6 +641,10 @@ Public Class Frm788P_ZAPROS_JOURNAL
       Handles MnuColorOff.Click
 
         Priz_Color = Not Priz_Color
+        ' The column styles keep the flag they were built with, so each gets the new one.
+        For Each cs As DataGridColumnStyle In ts.GridColumnStyles
+            If TypeOf cs Is ClsStyle4512U_JOURNAL Then CType(cs, ClsStyle4512U_JOURNAL).Style4512U_JOURNAL("PR_KVITOK", GridDoc, Priz_Color)
+        Next
         GridDoc.Refresh()
 
     End Sub
@@ -728,7 +732,7 @@ Public Class Frm788P_ZAPROS_JOURNAL
             ' The file is read before the connection opens, so a read failure exits without
             ' touching the database.
             Dim myStreamReader As New FileStream(strFULLNAME_FILE_FOR_DB.Trim, FileMode.OpenOrCreate, FileAccess.Read)
-            ReDim aryImageFile(CInt(myStreamReader.Length))
+            ReDim aryImageFile(CInt(myStreamReader.Length) - 1)
             Try
                 myStreamReader.Read(aryImageFile, 0, CInt(myStreamReader.Length))
             Catch ex As IOException
@@ -873,7 +877,7 @@ Public Class Frm788P_ZAPROS_JOURNAL
                 ' The stored notice is written to a temp file on every current-cell change, so it
                 ' can be opened or sent again.
                 aryImageFile = CType(DS.Tables(0).Rows(CurRowInDS(CInt(GridDoc.Item(GridDoc.CurrentRowIndex, TSGrids.GetColNumberByName(ts, tsColumnsCount, "FILE_ID"))))).Item("REPLY"), Byte())
-                lenFile = UBound(aryImageFile)
+                lenFile = aryImageFile.Length
 
                 strTempFile = BCCAS.SpecialDirectory.CreateTempFile(GridDoc.Item(GridDoc.CurrentRowIndex, TSGrids.GetColNumberByName(ts, tsColumnsCount, "REPLY_FILENAME")).ToString)
 
@@ -1457,7 +1461,7 @@ Public Class Frm788P_ZAPROS_JOURNAL
         ' The label is non-empty exactly when a notice is stored, so these buttons follow it.
         If LblImageInDB.Text.Trim.Length > 0 Then
             btnShowReplyInDB.Enabled = True
-            btnDelReplyInDB.Enabled = True
+            btnDelReplyInDB.Enabled = Not BCCAS.Current.User.IsAUDIT
         Else
             btnShowReplyInDB.Enabled = False
             btnDelReplyInDB.Enabled = False

@@ -19,8 +19,9 @@ Public Class Jobs_S8_ArchivesTests
     ' 13.30 788-П → Формирование архивных файлов с запросами информации о ДТ, twice (two signed queries, one after the
     ' other); 13.31 Журнал регистрации архивных файлов → «Детализация архивного файла» of the second archive shows that
     ' archive in its header (its number of the day and name), not the first; the journal names its status and counts its
-    ' queries (both signed ones are in it). The first saved «Не принят», the second, which has no notice, keeps «Отправлен»
-    ' when its send date is saved. (13.35, the messages' journal, likewise.)
+    ' queries (both signed ones are in it). The first saved «Не принят» with its notice, the second, which has no notice,
+    ' keeps «Отправлен» when its send date is saved. (13.35, the messages' journal, likewise.) An auditor moving to the
+    ' first (from the second) may open its stored notice, but not delete it.
     <Fact>
     Public Sub DtQueryJournal_DetailsShowTheChosenArchive()
         ReadBCCASSET()
@@ -47,6 +48,8 @@ Public Class Jobs_S8_ArchivesTests
                 End Using
                 made.Add(Path.GetFileName(Directory.GetFiles(archives).Single(Function(a) Not made.Contains(Path.GetFileName(a)))))
             Next
+            Dim notice = Path.Combine(NewFolder(), "UV" & Path.GetFileNameWithoutExtension(made(0)) & ".xml")
+            File.WriteAllText(notice, "<UV/>")
             Using answers = New ModalAnswers().
                 Answer(Of Frm788P_ZAPROS_JOURNAL)(
                     Sub(f)
@@ -54,6 +57,7 @@ Public Class Jobs_S8_ArchivesTests
                         For Each a In made
                             f.GridDoc.CurrentRowIndex = rows().FindIndex(Function(r) CStr(r("ARJ_FILENAME")) = a)
                             If a = made(0) Then f.cmbPR_KVITOK.SelectedIndex = 2
+                            If a = made(0) Then f.tbReplyFile.Text = notice
                             f.tbDATE_O.Text = Format(Date.Today, "dd.MM.yyyy")
                             f.btnSave.PerformClick()
                         Next
@@ -76,6 +80,25 @@ Public Class Jobs_S8_ArchivesTests
         Assert.Equal(CStr(second("NUM_F")) & " " & made(1), header)
         Assert.Equal("Отправлен|2", named)
         Assert.Equal("0", second("PR_KVITOK").ToString())
+        Dim buttons As String = Nothing
+        main = MainWindow()
+        Try
+            AsAuditor(Sub()
+                          Using answers = New ModalAnswers().Answer(Of Frm788P_ZAPROS_JOURNAL)(
+                              Sub(f)
+                                  Dim rows = CType(f.GetType().GetField("DS", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), DataSet).Tables(0).Rows.Cast(Of DataRow).ToList()
+                                  For Each a In {made(1), made(0)}
+                                      f.GridDoc.CurrentRowIndex = rows.FindIndex(Function(r) CStr(r("ARJ_FILENAME")) = a)
+                                  Next
+                                  buttons = f.btnShowReplyInDB.Enabled & "|" & f.btnDelReplyInDB.Enabled
+                              End Sub)
+                              Run(main, "mnu788P_Zapros_Journal_Click")
+                          End Using
+                      End Sub)
+        Finally
+            CloseMainWindow()
+        End Try
+        Assert.Equal("True|False", buttons)
     End Sub
 
 End Class
