@@ -77,6 +77,7 @@ Partial Public Class Frm788P_ZAPROS_JOURNAL_DETAILS
         btnShowReplyInDB.Enabled = False
 
         FillFieldsARJFile()
+        If Me.IsDisposed Then Exit Sub
         FillGrid(0)
 
         If Current.User.IsAUDIT = True Then
@@ -413,6 +414,8 @@ Partial Public Class Frm788P_ZAPROS_JOURNAL_DETAILS
 
         ' 0 means no current request, and GridDoc_Paint skips repositioning for it.
         CurrentNPP_ID = 0
+        strFULLNAME_FILE_FROM_DB_TEMP = ""
+        strFULLNAME_FILE_FOR_DB = ""
 
         If GridDoc.CurrentRowIndex >= 0 And GridDocCount > 0 Then
             CurrentNPP_ID = CInt(GridDoc(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "NPP_ID")))
@@ -454,14 +457,12 @@ Partial Public Class Frm788P_ZAPROS_JOURNAL_DETAILS
             If IsDBNull(DS.Tables(0).Rows(CurRowInDS(GridDoc(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "NPP_ID"))))("REPLY")) = False Then
                 _strTempFile = ""
                 _bDataBuffer = DS.Tables(0).Rows(CurRowInDS(GridDoc(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "NPP_ID"))))("REPLY")
-                ' UBound is the last index, one less than the buffer length, and that is how many
-                ' bytes get written. A buffer saved by SaveEM from a 100-byte file holds 101
-                ' bytes, and 100 are written back.
-                _lngFileLength = UBound(_bDataBuffer)
+                ' The whole stored buffer is written back.
+                _lngFileLength = _bDataBuffer.Length
 
                 _strTempFile = BCCAS.SpecialDirectory.CreateTempFile(GridDoc(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "REPLY_FILENAME")).ToString)
-                ' An empty path from CreateTempFile skips writing, and the stored paths keep their
-                ' previous values.
+                ' An empty path from CreateTempFile skips writing, and the stored paths stay
+                ' empty.
                 If _strTempFile.Length Then
                     Dim _outFile As New System.IO.FileStream(_strTempFile, System.IO.FileMode.OpenOrCreate, System.IO.FileAccess.Write)
                     Try
@@ -737,10 +738,9 @@ Partial Public Class Frm788P_ZAPROS_JOURNAL_DETAILS
 
         If strFULLNAME_FILE_FOR_DB.Trim.Length > 0 Then
             Dim _inFile As New FileStream(strFULLNAME_FILE_FOR_DB.Trim, System.IO.FileMode.OpenOrCreate, System.IO.FileAccess.Read)
-            ' ReDim with the stream length allocates one byte more than the file, because VB array
-            ' bounds are inclusive, so the stored REPLY carries that extra zero byte. For example,
-            ' a 100-byte file gives a 101-byte buffer.
-            ReDim bDataBuffer(_inFile.Length)
+            ' VB array bounds are inclusive, so the upper bound is one less than the stream
+            ' length and the stored REPLY holds the file exactly.
+            ReDim bDataBuffer(_inFile.Length - 1)
 
             Try
                 _inFile.Read(bDataBuffer, 0, _inFile.Length)
@@ -918,6 +918,10 @@ Partial Public Class Frm788P_ZAPROS_JOURNAL_DETAILS
     '****************************************************************
     Private Sub MnuColorOff_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuColorOff.Click
         Priz_Color = Not Priz_Color
+        ' The column styles keep the flag they were built with, so each gets the new one.
+        For Each cs As DataGridColumnStyle In ts.GridColumnStyles
+            If TypeOf cs Is ClsStyle4512U_JOURNALD Then CType(cs, ClsStyle4512U_JOURNALD).Style4512U_JOURNALD("STATUS_CHECK", Me.GridDoc, Priz_Color)
+        Next
         GridDoc.Refresh()
     End Sub
 
@@ -1025,12 +1029,13 @@ Partial Public Class Frm788P_ZAPROS_JOURNAL_DETAILS
 #Region " Проверка доступности кнопок"
     ''' <summary>
     ''' The label text doubles as the "reply stored" flag. View and delete are enabled exactly when
-    ''' it is non-empty, so any code that writes to this label also toggles those buttons.
+    ''' it is non-empty (delete never for audit users), so any code that writes to this label also
+    ''' toggles those buttons.
     ''' </summary>
     Private Sub LblImageInDB_TextChanged(sender As Object, e As EventArgs) Handles LblImageInDB.TextChanged
         If LblImageInDB.Text.Trim.Length > 0 Then
             btnShowReplyInDB.Enabled = True
-            btnDelReplyInDB.Enabled = True
+            btnDelReplyInDB.Enabled = Not Current.User.IsAUDIT
         Else
             btnShowReplyInDB.Enabled = False
             btnDelReplyInDB.Enabled = False
