@@ -222,7 +222,7 @@ Partial Public Class Frm788P_ZAPROS_KVIT
                 ' "CBR" and has the ES layout of exactly 43 characters. Both layouts must also
                 ' carry the bank's registration number.
                 If (FileInfo.Name.ToString.Trim.Substring(0, 1) = "E" And IsFormatUV(FileInfo.Name.ToString.Trim, 31)) _
-                Or (FileInfo.Name.ToString.Trim.Substring(0, 3) = "CBR" And IsFormatES(FileInfo.Name.ToString.Trim, 43)) Then
+                Or (FileInfo.Name.ToString.Trim.StartsWith("CBR", StringComparison.Ordinal) And IsFormatES(FileInfo.Name.ToString.Trim, 43)) Then
 
                     bCheckXML = False
 
@@ -874,7 +874,7 @@ Partial Public Class Frm788P_ZAPROS_KVIT
                 ' gets the raw content, not the values shown in the grid.
                 xmlstring = System.IO.File.ReadAllText(sPathToKVITOK, System.Text.Encoding.GetEncoding(1251))
 
-            Catch ex As IO.IOException
+            Catch ex As Exception
                 MsgBox("Ошибка при чтении файла ЭС с ДТ / Уведомления о невозможности направления информации о ДТ" & vbCrLf & sPathToKVITOK.Trim & vbCrLf & vbCrLf & ex.Message & vbCrLf & ex.Source.ToString, MsgBoxStyle.Exclamation, "Чтение файла ЭС с ДТ / Уведомления о невозможности направления информации о ДТ")
                 Exit Function
             End Try
@@ -988,7 +988,7 @@ Partial Public Class Frm788P_ZAPROS_KVIT
         GbUslOtbora.Enabled = True
         GbADDForce.Enabled = True
 
-        btnSaveKvitok.Enabled = True
+        btnSaveKvitok.Enabled = GridDocCount > 0 AndAlso Not BCCAS.Current.User.IsAUDIT
         btnClose.Enabled = True
     End Sub
 
@@ -1140,6 +1140,10 @@ Partial Public Class Frm788P_ZAPROS_KVIT
 
     Private Sub MnuColorOff_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuColorOff.Click
         Priz_Color = Not Priz_Color  '0 - цвет выключен, 1 - цвет включен
+        ' The column styles keep the flag they were built with, so each gets the new one.
+        For Each cs As DataGridColumnStyle In ts.GridColumnStyles
+            If TypeOf cs Is ClsStyle4512U_KVIT Then CType(cs, ClsStyle4512U_KVIT).Style4512U_KVIT("STATUS_CHECK", GridDoc, Priz_Color, "")
+        Next
         GridDoc.Refresh()
     End Sub
 
