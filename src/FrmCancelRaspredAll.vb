@@ -14,10 +14,11 @@ Public Class FrmCancelRaspredAll
         Me.cmbResidents.Items.Clear()
         Me.cmbResidents.Items.Add("< все >")
         DS_Residents.Clear()
-        ' A non-zero result means the client read failed. The list is left empty and the rest of
-        ' the setup is skipped, so Check will refuse to run.
+        ' A non-zero result means the client read failed. The client and contract lists are left
+        ' empty and the rest of the setup is skipped, so Check will refuse to run.
         If (Read_Residents(Me.cmbResidents, DS_Residents, True, -1) <> 0) Then
             Me.cmbResidents.Items.Clear()
+            Me.cmbDogovor.Items.Clear()
             Exit Sub
         Else
             ' Setting index 0 raises cmbResidents_SelectedIndexChanged, which resets the contract
