@@ -340,6 +340,7 @@ Public Class FrmChangeTypeSaveGraficFiles
 
         'Открываем протокол
         StartWriteProtokol()
+        If sw Is Nothing Then Exit Sub
 
         'Запускаем изменение способа хранения выбранных ЭКД
         MakeChangeTypeSave(PR_ShowProt)
@@ -758,7 +759,7 @@ Public Class FrmChangeTypeSaveGraficFiles
                 FileName = DS.Tables(0).Rows(0).Item("NAME_FILE")
                 FileFullName = sPathToSave + FileName
                 sPath = FileFullName
-                Dim fsw As New FileStream(FileFullName, FileMode.OpenOrCreate, FileAccess.Write)
+                Dim fsw As New FileStream(FileFullName, FileMode.Create, FileAccess.Write)
 
                 Try
                     fsw.Write(tmp, 0, FileLength)
@@ -1169,6 +1170,8 @@ Public Class FrmChangeTypeSaveGraficFiles
             WriteRow("==============================================================================================================================")
         Catch ex As Exception
             MsgError("Ошибка при формировании протокола массового изменения способа хранения электронных копий документов: " + ex.Message.ToString, "Сообщение об ошибке")
+            CloseProtokol()
+            sw = Nothing
         End Try
     End Sub
 

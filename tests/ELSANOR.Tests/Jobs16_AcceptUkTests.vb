@@ -176,6 +176,11 @@ Public Class Jobs16_AcceptUkTests
                         Dim grid = DirectCast(f.GridPrintDoc.DataSource, DataSet).Tables(0)
                         Assert.Equal({copies(0), documents(0)}, grid.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("FILES_ID"))))
                         f.GridPrintDoc.Item(0, 3) = True
+                        ' A protocol folder that cannot be made (under a file) stops the run before any copy is changed.
+                        gPathProtokol = IO.Path.Combine(files(0), "протоколы")
+                        Run(f, "btnPrint_Click")
+                        Assert.Equal("1", Rows(db.ConnectionString(), "GRAFIC_FILES_SELECT_BY_ID", "@RESIDENT_ID", client.Item1, "@FILES_ID", copies(0)).Rows(0)("TYPE_SAVE").ToString())
+                        gPathProtokol = folder
                         Run(f, "btnPrint_Click")
                     End Sub)
                 Run(main, "mnuChangeTypeSaveGraficFiles_Click")
