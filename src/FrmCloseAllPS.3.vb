@@ -119,7 +119,11 @@ Partial Public Class FrmCloseAllPS
                     Exit Function
                 End If
             Catch ex As Exception
-
+                Beep()
+                MsgBox("Неверный путь к каталогу с файлами.", MsgBoxStyle.Exclamation, Me.Text)
+                TabPS_Close.SelectedTab = TabPrint
+                tbPathToFile.Focus()
+                Exit Function
             End Try
         End If
 
@@ -146,7 +150,11 @@ Partial Public Class FrmCloseAllPS
                         Exit Function
                     End If
                 Catch ex As Exception
-
+                    Beep()
+                    MsgBox("Неверный путь к каталогу с XML-файлами.", MsgBoxStyle.Exclamation, Me.Text)
+                    TabPS_Close.SelectedTab = TabPrint
+                    tbPathToXML.Focus()
+                    Exit Function
                 End Try
             End If
         End If
