@@ -3,10 +3,11 @@ Public Class FrmCountOtchet
         Me.Close()
     End Sub
     Private Sub BtnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSave.Click
-        ' AndAlso keeps this order, so Convert.ToInt16 runs only after the text has proved
-        ' non-empty and numeric.
-        If Len(tbCount.Text.Trim()) > 0 AndAlso IsNumeric(tbCount.Text.Trim()) AndAlso Convert.ToInt16(tbCount.Text.Trim()) <= 12 Then 'Если не пустое
-            gN_Otchet = Convert.ToInt16(tbCount.Text.Trim())
+        ' AndAlso keeps this order, so the range test runs only after the text has proved
+        ' non-empty and a whole number.
+        Dim nCount As Short
+        If Len(tbCount.Text.Trim()) > 0 AndAlso Short.TryParse(tbCount.Text.Trim(), nCount) AndAlso nCount >= 1 AndAlso nCount <= 12 Then 'Если не пустое
+            gN_Otchet = nCount
             Me.Close()
         Else
             MsgBox("Некорректное значение для числа отчетных периодов", MsgBoxStyle.Exclamation, "Число отчетных периодов")
