@@ -34,6 +34,9 @@ Partial Public Class FrmDBValOper
                                         " , @KVALK       = " & _
                                         IIf(memKVALK.Trim.Length > 0, ("'" & memKVALK.Trim.Replace("'", "''") & "'"), "NULL").ToString
 
+        Dim oXL As Object = Nothing
+        Dim OldCultureInfo As CultureInfo = System.Threading.Thread.CurrentThread.CurrentCulture
+
         Try
             With DsExportToExcel
                 .Reset()
@@ -49,7 +52,6 @@ Partial Public Class FrmDBValOper
                 Exit Sub
             End If
 
-            Dim oXL As Object
             Dim RowCount As Integer
             Dim oBook As Object
 
@@ -82,6 +84,7 @@ Partial Public Class FrmDBValOper
                     DsExportToExcel.Reset()
                     DsExportToExcel.Clear()
 
+                    oXL.Quit()
                     BCCAS.Message.Information("Количество строк, возвращенных запросом, превышает 65 536." & vbCrLf & "MS Excel имеет ограничение - не более 65 536 строк." & vbCrLf & _
                                               "Укажите дополнительные условия для уменьшения количества строк, возвращаемых запросом.", Me.Text)
                     Exit Sub
@@ -93,12 +96,11 @@ Partial Public Class FrmDBValOper
                     DsExportToExcel.Reset()
                     DsExportToExcel.Clear()
 
+                    oXL.Quit()
                     BCCAS.Message.Information("Количество строк, возвращенных запросом (" & RowCount.ToString("#,#", New System.Globalization.CultureInfo("ru-RU")) & "), превышает 1 048 576. MS Excel имеет ограничение - не более 1 048 576 строк.", "Укажите дополнительные условия для уменьшения количества строк, возвращаемых запросом.", Me.Text)
                     Exit Sub
                 End If
             End If
-            Dim OldCultureInfo As CultureInfo = System.Threading.Thread.CurrentThread.CurrentCulture
-
             Dim oldDateTimeFormat As DateTimeFormatInfo = System.Threading.Thread.CurrentThread.CurrentCulture.DateTimeFormat
             Dim oldNumberFormat As NumberFormatInfo = System.Threading.Thread.CurrentThread.CurrentCulture.NumberFormat
 
@@ -870,13 +872,17 @@ Partial Public Class FrmDBValOper
 
             Catch ex As Exception
                 MsgBox("Ошибка записи в файл: " & tbPathToDOC.Text.Trim.Trim() & vbCrLf & "Возможно файл открыт или используется другим пользователем или каталог, в котором формируется файл имеет разрешение только на чтение.", MsgBoxStyle.Exclamation, "Сообщение")
+                oXL.Quit()
+                oXL = Nothing
 
 
             End Try
 
         Catch ex As Exception
             MsgBox("Ошибка чтения информации." & vbCrLf & ex.ToString, MsgBoxStyle.Exclamation, "Сообщение об ошибке")
+            If oXL IsNot Nothing Then oXL.Quit()
         Finally
+            System.Threading.Thread.CurrentThread.CurrentCulture = OldCultureInfo
             StatusBarPanel1.Text = ""
             gConString.Close()
         End Try
