@@ -483,6 +483,7 @@ Partial Public Class FrmDBValOper
         DlgFrmMonth.ShowDialog()
         ' An empty sDate from the dialog leaves the current text unchanged.
         txtDREF_C.Text = IIf(DlgFrmMonth.sDate.Trim.Length > 0, DlgFrmMonth.sDate.Trim, txtDREF_C.Text)
+        DlgFrmMonth.Dispose()
     End Sub
 
     Private Sub btnMonth_DREF_PO_Click(sender As System.Object, e As System.EventArgs) Handles btnMonth_DREF_PO.Click
@@ -490,6 +491,7 @@ Partial Public Class FrmDBValOper
         DlgFrmMonth.ShowDialog()
         ' An empty sDate from the dialog leaves the current text unchanged.
         txtDREF_PO.Text = IIf(DlgFrmMonth.sDate.Trim.Length > 0, DlgFrmMonth.sDate.Trim, txtDREF_PO.Text)
+        DlgFrmMonth.Dispose()
     End Sub
 
 End Class
