@@ -83,9 +83,9 @@ Public Class FrmDBValSendCB
         Me.tbTelefon.Text = ReadValueFromSetFileByBank_ID("DV_VAL_TEL_ISP")
 
         sEMail = ""
-        ' If GetPrivateIni fails, sEMail stays empty and the e-mail box is left blank.
+        ' Read under this bank's key as saved, else the plain key; a failed read leaves the box blank.
         On Error Resume Next
-        sEMail = GetPrivateIni(gAppName, "DV_VAL_E_MAIL", gBCCASSETFileName)
+        sEMail = ReadValueFromSetFileByBank_ID("DV_VAL_E_MAIL")
         On Error GoTo 0
 
         If sEMail.Trim.Length > 0 Then
@@ -323,6 +323,7 @@ Public Class FrmDBValSendCB
             Fill_File = False
         ElseIf MakeTitleProtokol(sFileProtokol, hand) <> 0 Then
             Fill_File = False
+            FileClose(hand)
         Else
 
             ' Определить вспомогательный файл
@@ -773,7 +774,7 @@ Public Class FrmDBValSendCB
 
                     ' Формируем запись в протоколе
                     PrintLine(hand, CStr(i + 1).PadLeft(6) & "   " & Format(MyDataSet.Tables(0).Rows(i)("D_REFER"), "dd.MM.yyyy") & "       " & MyDataSet.Tables(0).Rows(i)("DIRECTION").ToString.Trim & "         " & _
-                                                       MyDataSet.Tables(0).Rows(i)("KODOP").ToString.Trim & "   " & MyDataSet.Tables(0).Rows(i)("N_SCHET").ToString.Trim.PadRight(25) & "     " & FormatSumForXML(Convert.ToDecimal(MyDataSet.Tables(0).Rows(i)("SUMP"))).PadLeft(20))
+                                                       MyDataSet.Tables(0).Rows(i)("KODOP").ToString.Trim & "   " & MyDataSet.Tables(0).Rows(i)("N_SCHET").ToString.Trim.PadRight(25) & "     " & If(IsDBNull(MyDataSet.Tables(0).Rows(i)("SUMP")), "", FormatSumForXML(Convert.ToDecimal(MyDataSet.Tables(0).Rows(i)("SUMP")))).PadLeft(20))
                 Next
 
                 PrintLine(hand, "===============================================================================================")
@@ -811,6 +812,8 @@ Public Class FrmDBValSendCB
                     sr = New StreamReader(sTmpFileName, System.Text.Encoding.GetEncoding(866))
                 Catch ex As Exception
                     Fill_File = False
+                    sw.Close()
+                    FileClose(hand)    ' Закрытие протокола
                     MsgError("Электронное сообщение для передачи информации из базы данных по валютным операциям в ЦБ России не сформировано." & vbCrLf & "Ошибка открытия файла " & sLocalFileName & vbCrLf & "Возможно файл используется другим Пользователем или каталог, в котором формируется файл имеет разрешение только на чтение." & vbCrLf & ex.ToString, Me.Text)
                     Exit Function
                 End Try
@@ -944,6 +947,7 @@ Public Class FrmDBValSendCB
                 MyCommand.SelectCommand.Parameters.AddWithValue("@KOD", ChkListKODOP.Items(i).ToString.Trim.Substring(0, 5))
                 MyCommand.SelectCommand.Parameters.AddWithValue("@PR_CB", CInt(flag))
                 MyCommand.SelectCommand.CommandTimeout = gCommandTimeout
+                MyDataSet.Clear()
                 MyCommand.Fill(MyDataSet)
                 iRet = MyDataSet.Tables(0).Rows(0).Item("RC")
                 If iRet <> 0 Then
