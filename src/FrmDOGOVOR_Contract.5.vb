@@ -278,7 +278,11 @@ Partial Public Class FrmDOGOVOR_Contract
                     Exit Function
                 End If
             Catch ex As Exception
-                ' Text that CDbl cannot parse fails the check without a message.
+                ' Text that CDbl cannot parse fails the check with the same message.
+                Beep()
+                MsgBox("Некорректное значение суммы.", MsgBoxStyle.Exclamation, Me.Text)
+                TabPS_Contract.SelectedTab = TabContractRekvizit
+                tbR3_G7.Focus()
                 Exit Function
             End Try
         End If
