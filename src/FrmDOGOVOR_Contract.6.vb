@@ -34,7 +34,7 @@ Partial Public Class FrmDOGOVOR_Contract
         If Not IsDBNull(DS_InPartner.Tables(0).Rows(ind_currentSelect)("INN")) Then tbINN.Text = DS_InPartner.Tables(0).Rows(ind_currentSelect)("INN").ToString().Trim
         ' The combo's SelectedIndex is used directly as a row index into DS_InPartner, so the
         ' combo items must be added in the same order as the rows of DS_InPartner.Tables(0).
-        If Not IsDBNull(DS_InPartner.Tables(0).Rows(ind_currentSelect)("TYPE")) Then tbTypeInPart1.Text = DS_InPartner.Tables(0).Rows(ind_currentSelect)("NAME_TYPE")
+        If Not IsDBNull(DS_InPartner.Tables(0).Rows(ind_currentSelect)("TYPE")) Then tbTypeInPart1.Text = DS_InPartner.Tables(0).Rows(ind_currentSelect)("NAME_TYPE").ToString().Trim
 
         ' The bank list must be reloaded before FillFieldsIn_Part_Bank runs, and READ_DOG depends
         ' on DS_InPartBank being refilled here when it changes the selection.
