@@ -123,9 +123,9 @@ Partial Public Class FrmDOGOVOR_Contract
     End Sub
 
     Private Sub btnAddIN_PART_BANK_Click(sender As Object, e As EventArgs) Handles btnAddIN_PART_BANK.Click
-        If cmbListInPartner.Text.Trim().Length > 0 Then
+        If cmbListInPartner.Text.Trim().Length > 0 AndAlso cmbListInPartner.SelectedIndex >= 0 Then
             ' The partner ID is read from the DS_InPartner row at the combo's selected index. The
-            ' check above only looks at the text, not at that index.
+            ' check above requires both text and a selected list item.
             Dim FrmInPartBank As FrmEDIT_IN_PART_BANKS = New FrmEDIT_IN_PART_BANKS(Action.Insert, _resident_id, CInt(DS_InPartner.Tables(0).Rows(cmbListInPartner.SelectedIndex).Item("PARTNER_ID")), 0)
             FrmInPartBank.ShowDialog()
             ' The dialog reports a saved bank through a positive NewInPartBankID. Cancelling, or a
