@@ -34,7 +34,7 @@ Partial Public Class FrmDOGOVOR_Contract
         frm.ShowDialog()
         ' Read the current code before the list is cleared and reloaded, because the reload
         ' replaces the rows that SelectedIndex points into.
-        Dim save_KOD As String = DS_VID_KONTR.Tables(0).Rows(cmbKodContract.SelectedIndex)("KOD")
+        Dim save_KOD As String = If(cmbKodContract.SelectedIndex >= 0, CStr(DS_VID_KONTR.Tables(0).Rows(cmbKodContract.SelectedIndex)("KOD")), "")
         cmbKodContract.Items.Clear()
         ' Reselection only happens when the reload returns 0.
         If Vid_KontrRead_DS(cmbKodContract, 3, DS_VID_KONTR) = 0 Then
@@ -46,6 +46,7 @@ Partial Public Class FrmDOGOVOR_Contract
                 FindVID_KONTRInCmbKodContract(save_KOD)
             End If
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub READ_OPLATA_DOGOVOR(Optional _curDOG_NPP As Boolean = False)
@@ -103,7 +104,7 @@ Partial Public Class FrmDOGOVOR_Contract
                                            CInt(gridOPLATA_DOGOVOR.CurrentRow.Cells("OPL_DOG_NPP").FormattedValue),
                                            CInt(gridOPLATA_DOGOVOR.CurrentRow.Cells("OPL_ID").FormattedValue), Nothing)
             frm.ShowDialog()
-            READ_OPLATA_DOGOVOR()
+            READ_OPLATA_DOGOVOR(rbOD_ForDOG_NPP.Checked)
         End If
     End Sub
 
@@ -113,7 +114,7 @@ Partial Public Class FrmDOGOVOR_Contract
                                            CInt(gridOPLATA_DOGOVOR.CurrentRow.Cells("OPL_DOG_NPP").FormattedValue),
                                            CInt(gridOPLATA_DOGOVOR.CurrentRow.Cells("OPL_ID").FormattedValue), Nothing)
             frm.ShowDialog()
-            READ_OPLATA_DOGOVOR()
+            READ_OPLATA_DOGOVOR(rbOD_ForDOG_NPP.Checked)
         End If
     End Sub
 
@@ -123,7 +124,7 @@ Partial Public Class FrmDOGOVOR_Contract
         Dim frm As New FrmOPLATA_DOGOVORD(Action.Insert, _resident_id, _dog_id, _dog_npp, 0,
                                        {tbN_KONTR.Text, tbD_KONTR.Text, tbN_DOPSOGL.Text, tbD_DOPSOGL.Text, strVID_DOG, cmbKVALK.Text})
         frm.ShowDialog()
-        READ_OPLATA_DOGOVOR()
+        READ_OPLATA_DOGOVOR(rbOD_ForDOG_NPP.Checked)
     End Sub
 
     Private Sub btnRemoveOplata_Click(sender As Object, e As EventArgs) Handles btnRemoveOplata.Click
@@ -136,7 +137,7 @@ Partial Public Class FrmDOGOVOR_Contract
                 FrmOPLATA_DOGOVORD.DeleteOplataDogovor(_resident_id, _dog_id,
                                     CInt(gridOPLATA_DOGOVOR.CurrentRow.Cells("OPL_DOG_NPP").FormattedValue),
                                     CInt(gridOPLATA_DOGOVOR.CurrentRow.Cells("OPL_ID").FormattedValue), True)
-                READ_OPLATA_DOGOVOR()
+                READ_OPLATA_DOGOVOR(rbOD_ForDOG_NPP.Checked)
             End If
         End If
     End Sub
