@@ -516,7 +516,7 @@ Partial Public Class FrmDOGOVOR_Credit
             ' whole-contract view a row can belong to another supplement.
             Dim frm As New FrmOPLATA_DOGOVORD(Action.Edit, _resident_id, _dog_id, CInt(gridOPLATA_DOGOVOR.CurrentRow.Cells("OPL_DOG_NPP").FormattedValue), CInt(gridOPLATA_DOGOVOR.CurrentRow.Cells("OPL_ID").FormattedValue), Nothing)
             frm.ShowDialog()
-            READ_OPLATA_DOGOVOR()
+            READ_OPLATA_DOGOVOR(rbOD_ForDOG_NPP.Checked)
         End If
     End Sub
 
@@ -524,7 +524,7 @@ Partial Public Class FrmDOGOVOR_Credit
         If gridOPLATA_DOGOVOR.CurrentRow IsNot Nothing Then
             Dim frm As New FrmOPLATA_DOGOVORD(Action.Edit, _resident_id, _dog_id, CInt(gridOPLATA_DOGOVOR.CurrentRow.Cells("OPL_DOG_NPP").FormattedValue), CInt(gridOPLATA_DOGOVOR.CurrentRow.Cells("OPL_ID").FormattedValue), Nothing)
             frm.ShowDialog()
-            READ_OPLATA_DOGOVOR()
+            READ_OPLATA_DOGOVOR(rbOD_ForDOG_NPP.Checked)
         End If
     End Sub
 
@@ -533,7 +533,7 @@ Partial Public Class FrmDOGOVOR_Credit
         ' form are passed to prefill it.
         Dim frm As New FrmOPLATA_DOGOVORD(Action.Insert, _resident_id, _dog_id, _dog_npp, 0, {tbN_KONTR.Text, tbD_KONTR.Text, tbN_DOPSOGL.Text, tbD_DOPSOGL.Text, strVID_DOG, cmbKVALK.Text})
         frm.ShowDialog()
-        READ_OPLATA_DOGOVOR()
+        READ_OPLATA_DOGOVOR(rbOD_ForDOG_NPP.Checked)
     End Sub
 
     Private Sub btnRemoveOplata_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemoveOplata.Click
@@ -543,7 +543,7 @@ Partial Public Class FrmDOGOVOR_Credit
                                 "Удаление платежа", True) <> System.Windows.Forms.DialogResult.No Then
                 FrmOPLATA_DOGOVORD.DeleteOplataDogovor(_resident_id, _dog_id, CInt(gridOPLATA_DOGOVOR.CurrentRow.Cells("OPL_DOG_NPP").FormattedValue), CInt(gridOPLATA_DOGOVOR.CurrentRow.Cells("OPL_ID").FormattedValue), True)
 
-                READ_OPLATA_DOGOVOR()
+                READ_OPLATA_DOGOVOR(rbOD_ForDOG_NPP.Checked)
             End If
         End If
     End Sub
