@@ -138,6 +138,10 @@ Partial Public Class FrmDOGOVOR_IN_PART
 
         If i >= 0 Then
             With DS_InPartner
+                tbPARTNER_KODS.Text = ""
+                tbPARTNER_NAMES.Text = ""
+                tbINN.Text = ""
+                tbTYPE_IN_PART.Text = ""
                 If Not IsDBNull(.Tables(0).Rows(i).Item("KODS")) Then
                     tbPARTNER_KODS.Text = .Tables(0).Rows(i).Item("KODS").ToString.Trim
                 End If
@@ -147,7 +151,7 @@ Partial Public Class FrmDOGOVOR_IN_PART
                 If Not IsDBNull(.Tables(0).Rows(i).Item("INN")) Then
                     tbINN.Text = .Tables(0).Rows(i).Item("INN").ToString.Trim
                 End If
-                If Not IsDBNull(.Tables(0).Rows(i).Item("TYPE")) Then
+                If Not IsDBNull(.Tables(0).Rows(i).Item("NAME_TYPE")) Then
                     tbTYPE_IN_PART.Text = CStr(.Tables(0).Rows(i).Item("NAME_TYPE"))
                 End If
                 ' Any non-null value counts as affiliated; the value itself is not read.
