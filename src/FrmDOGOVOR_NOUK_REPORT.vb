@@ -51,7 +51,7 @@ Public Class FrmDOGOVOR_NOUK_REPORT
 
         ' Kinds "5" and "6" are the ones listed as "Договор" and get the loan report; every other
         ' kind gets the contract report.
-        If (DS_DOG.Tables(0).Rows(cmbDOG.SelectedIndex - 1).Item("VID_KONTR") = "5") Or (DS_DOG.Tables(0).Rows(cmbDOG.SelectedIndex - 1).Item("VID_KONTR") = "6") Then
+        If (DS_DOG.Tables(0).Rows(cmbDOG.SelectedIndex - 1).Item("VID_KONTR").ToString.Trim = "5") Or (DS_DOG.Tables(0).Rows(cmbDOG.SelectedIndex - 1).Item("VID_KONTR").ToString.Trim = "6") Then
             FrmReportViewer.Print_DOGOVOR_NOUK_CREDIT(CInt(RESIDENT_ID), CInt(DOG_ID))
         Else
             FrmReportViewer.Print_DOGOVOR_NOUK_CONTRACT(CInt(RESIDENT_ID), CInt(DOG_ID))
