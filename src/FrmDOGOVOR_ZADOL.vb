@@ -350,8 +350,9 @@ Public Class FrmDOGOVOR_ZADOL
             sqlCommand.SelectCommand.Parameters.AddWithValue("@DOG_NPP", curDOG_NPP)
             sqlCommand.SelectCommand.CommandTimeout = gCommandTimeout
             sqlCommand.Fill(DS)
-            ' When the contract is not found, the text boxes keep their earlier values.
+            ' When the contract is not found, the chosen contract and its text boxes are cleared.
             If DS.Tables(0).Rows.Count <= 0 Then
+                ClearDogovor()
                 MsgError("Договор не найден.", Me.Text)
                 Exit Sub
             Else
@@ -360,6 +361,7 @@ Public Class FrmDOGOVOR_ZADOL
                 tbInPart.Text = DS.Tables(0).Rows(0)("NAMEP").ToString.Trim
             End If
         Catch ex As Exception
+            ClearDogovor()
             MsgError("Ошибка при выполнении хранимой процедуры DOGOVOR_SELECT_BY_NPP." & Chr(13) & Chr(10) & ex.Message.ToString, Me.Text)
         Finally
             ' The shared connection is closed whether the fill succeeded or raised an error.
