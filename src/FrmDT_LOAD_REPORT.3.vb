@@ -112,6 +112,7 @@ Partial Public Class FrmDT_LOAD_REPORT
         Else
             Dim y As New FrmGTD_Info(CType(gridDT.CurrentRow.Cells("GTD_ID").FormattedValue, String))
             y.ShowDialog()
+            y.Dispose()
         End If
     End Sub
 
@@ -122,24 +123,28 @@ Partial Public Class FrmDT_LOAD_REPORT
         Dim sDate As String = tbD_LOAD_BEG.Text.Trim, fMonth As FrmMonth = New FrmMonth(sDate, False)
         fMonth.ShowDialog()
         tbD_LOAD_BEG.Text = IIf(fMonth.sDate.Trim.Length > 0, fMonth.sDate.Trim, tbD_LOAD_BEG.Text)
+        fMonth.Dispose()
     End Sub
 
     Private Sub btnMonth_D_DT_BEG_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnMonth_D_DT_BEG.Click
         Dim sDate As String = tbD_DT_BEG.Text.Trim, fMonth As FrmMonth = New FrmMonth(sDate, False)
         fMonth.ShowDialog()
         tbD_DT_BEG.Text = IIf(fMonth.sDate.Trim.Length > 0, fMonth.sDate.Trim, tbD_DT_BEG.Text)
+        fMonth.Dispose()
     End Sub
 
     Private Sub btnMonth_D_LOAD_END_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnMonth_D_LOAD_END.Click
         Dim sDate As String = tbD_LOAD_END.Text.Trim, fMonth As FrmMonth = New FrmMonth(sDate, False)
         fMonth.ShowDialog()
         tbD_LOAD_END.Text = IIf(fMonth.sDate.Trim.Length > 0, fMonth.sDate.Trim, tbD_LOAD_END.Text)
+        fMonth.Dispose()
     End Sub
 
     Private Sub btnMonth_D_DT_END_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnMonth_D_DT_END.Click
         Dim sDate As String = tbD_DT_END.Text.Trim, fMonth As FrmMonth = New FrmMonth(sDate, False)
         fMonth.ShowDialog()
         tbD_DT_END.Text = IIf(fMonth.sDate.Trim.Length > 0, fMonth.sDate.Trim, tbD_DT_END.Text)
+        fMonth.Dispose()
     End Sub
 
     Private Sub chkPR1_DU_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles chkPR1_DU.KeyDown
