@@ -391,10 +391,12 @@ Partial Public Class FrmDT_LOAD_REPORT
             If gridDT.CurrentRow.Cells("SPR_CONFIRM_PD_ID").FormattedValue.ToString.Length > 0 Then
                 frmObj = New FrmPDD(Action.Edit, CInt(gridDT.CurrentRow.Cells("RESIDENT_ID").FormattedValue), CInt(gridDT.CurrentRow.Cells("SPR_CONFIRM_PD_ID").FormattedValue), 0)
                 frmObj.ShowDialog()
+                frmObj.Dispose()
             End If
             If gridDT.CurrentRow.Cells("SPR_CONFIRM_VBK_PD_VBK_ID").FormattedValue.ToString.Length > 0 Then
                 frmObj = New FrmSPR_CONFIRM_VBKD(CInt(gridDT.CurrentRow.Cells("RESIDENT_ID").FormattedValue), CStr(gridDT.CurrentRow.Cells("PS_ID").FormattedValue), CInt(gridDT.CurrentRow.Cells("SPR_CONFIRM_VBK_PD_VBK_ID").FormattedValue))
                 frmObj.ShowDialog()
+                frmObj.Dispose()
             End If
 
         End If
@@ -406,6 +408,7 @@ Partial Public Class FrmDT_LOAD_REPORT
         If Not gridDT.CurrentRow Is Nothing Then
             frmObj = New FrmGTD_Info(CStr(gridDT.CurrentRow.Cells("GTD_ID").FormattedValue))
             frmObj.ShowDialog()
+            frmObj.Dispose()
         End If
     End Sub
 
