@@ -379,7 +379,7 @@ Public Class FrmDocClose_Open
 
     Private Sub btnClearDoc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClearDoc.Click
         ' The date range is left as typed; only the client and the type flags are reset.
-        cmbResidentsDoc.SelectedIndex = 0
+        If cmbResidentsDoc.Items.Count > 0 Then cmbResidentsDoc.SelectedIndex = 0
         cbDogovor.Checked = False
         cbPS.Checked = False
         cbOplata.Checked = False
@@ -390,7 +390,7 @@ Public Class FrmDocClose_Open
 
     Private Sub btnClearRekvizit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClearRekvizit.Click
         cbResidents.Checked = False
-        cmbResidentsRekvizit.SelectedIndex = 0
+        If cmbResidentsRekvizit.Items.Count > 0 Then cmbResidentsRekvizit.SelectedIndex = 0
         cbUpolnomr.Checked = False
         cbSchet.Checked = False
         cbIn_Part.Checked = False
@@ -405,7 +405,7 @@ Public Class FrmDocClose_Open
     Private Sub btnSelectAllRekvizit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelectAllRekvizit.Click
         cbResidents.Checked = True
         ' "Select all" also resets the client filter to all clients.
-        cmbResidentsRekvizit.SelectedIndex = 0
+        If cmbResidentsRekvizit.Items.Count > 0 Then cmbResidentsRekvizit.SelectedIndex = 0
         cbUpolnomr.Checked = True
         cbSchet.Checked = True
         cbIn_Part.Checked = True
@@ -414,7 +414,7 @@ Public Class FrmDocClose_Open
     End Sub
 
     Private Sub btnSelectAllDoc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelectAllDoc.Click
-        cmbResidentsDoc.SelectedIndex = 0
+        If cmbResidentsDoc.Items.Count > 0 Then cmbResidentsDoc.SelectedIndex = 0
         cbDogovor.Checked = True
         cbPS.Checked = True
         cbOplata.Checked = True
