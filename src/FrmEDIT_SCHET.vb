@@ -353,10 +353,11 @@ Public Class FrmEDIT_SCHET
         FiltrInputDate(sender)
     End Sub
     Private Sub dateSelectD_OPEN_Click(sender As Object, e As EventArgs) Handles dateSelectD_OPEN.Click
-        Dim _selD_OPEN As New FrmMonth(dateD_OPEN.Text.Trim, False)
-        _selD_OPEN.ShowDialog()
-        ' An empty result from the calendar keeps the current text.
-        dateD_OPEN.Text = IIf(_selD_OPEN.sDate.Trim.Length > 0, _selD_OPEN.sDate.Trim, dateD_OPEN.Text)
+        Using _selD_OPEN As New FrmMonth(dateD_OPEN.Text.Trim, False)
+            _selD_OPEN.ShowDialog()
+            ' An empty result from the calendar keeps the current text.
+            dateD_OPEN.Text = IIf(_selD_OPEN.sDate.Trim.Length > 0, _selD_OPEN.sDate.Trim, dateD_OPEN.Text)
+        End Using
     End Sub
 
     ' Проверка вводимой информации
