@@ -55,7 +55,7 @@ Public Class FrmEDIT_THIRD_PARTY
         End If
 
         Me.Text = If(_userOperation = Action.Insert, "Добавление Третьего лица", _
-            If(Not prClose AndAlso MDI.IsAccess(MDI.MDIForm.InPartBanks, Security.User.Access.Edit), "Редактирование Третьего лица", _
+            If(Not prClose AndAlso MDI.IsAccess(MDI.MDIForm.ThirdParty, Security.User.Access.Edit), "Редактирование Третьего лица", _
             "Просмотр Третьего лица" & If(prClose, " (информация закрыта для редактирования)", "")))
         btnSave.Text = If(_userOperation = Action.Insert, "Добавить", "Сохранить")
         ' Save is enabled in two cases only: Insert with Add rights, or Edit with Edit rights on a
