@@ -636,6 +636,7 @@ Partial Public Class FrmGRAFIC_FILESD_NEW
         Dim extension As String = ""
         ' Наименование файла
         Dim filename As Object
+        Dim response As HttpWebResponse = Nothing
 
         Try
             Dim request As HttpWebRequest = HttpWebRequest.Create(url)
@@ -650,7 +651,7 @@ Partial Public Class FrmGRAFIC_FILESD_NEW
             request.Timeout = 60 * 1000
             request.UserAgent = Me.UserAgent
 
-            Dim response As HttpWebResponse = request.GetResponse()
+            response = request.GetResponse()
             Dim contentDisposition As String = response.Headers.[Get]("Content-Disposition")
             Dim contentType As String = response.Headers.[Get]("Content-Type")
 
@@ -743,16 +744,19 @@ Partial Public Class FrmGRAFIC_FILESD_NEW
                 ' A VB array bound of 4096 gives 4097 bytes. Reading repeats until Read returns 0,
                 ' so a response of any length is copied whole.
                 Dim buf As Byte() = New Byte(4096) {}
-                Dim readLength As Integer = responseStream.Read(buf, 0, buf.Length)
                 Dim ret As New MemoryStream()
+                Try
+                    Dim readLength As Integer = responseStream.Read(buf, 0, buf.Length)
 
-                While readLength > 0
-                    ret.Write(buf, 0, readLength)
-                    readLength = responseStream.Read(buf, 0, buf.Length)
-                End While
+                    While readLength > 0
+                        ret.Write(buf, 0, readLength)
+                        readLength = responseStream.Read(buf, 0, buf.Length)
+                    End While
 
-                responseStream.Close()
-                response.Close()
+                Finally
+                    responseStream.Close()
+                    response.Close()
+                End Try
                 Me.PreviewFile(filename, extension, ret.ToArray)
 
             Else
@@ -763,6 +767,7 @@ Partial Public Class FrmGRAFIC_FILESD_NEW
             End If
 
         Catch oExc As Exception
+            If response IsNot Nothing Then response.Close()
             Me.NoPreview("Предварительный просмотр документа недоступен", "Не удалось получить сведения о документе. " & oExc.Message)
         End Try
 
