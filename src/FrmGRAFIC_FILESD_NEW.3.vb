@@ -8,6 +8,7 @@ Partial Public Class FrmGRAFIC_FILESD_NEW
 #Region " ВТОРИЧНЫЙ ПРОСМОТР ИЗОБРАЖЕНИЙ "
     ' ПОСЛЕ Вызова этой функции Tag картинки содержит в себе расширение файла изображения в верхнем регистре
     Private Sub Preview1_1()
+        HideWarning()
         Dim pathText As String = tbPATH.Text.Trim()
 
         If pathText = "" Then
@@ -146,6 +147,7 @@ Partial Public Class FrmGRAFIC_FILESD_NEW
         End If
 
         Dim fileExtension As String = ""
+        Dim response As Net.HttpWebResponse = Nothing
         Try
             Dim request As Net.HttpWebRequest = Net.WebRequest.Create(pathText)
             ' Sends the current Windows user's credentials to servers that ask for integrated
@@ -159,7 +161,7 @@ Partial Public Class FrmGRAFIC_FILESD_NEW
             request.Method = "GET"
             request.Timeout = 60000 '60 sec
             request.UserAgent = UserAgent
-            Dim response As Net.HttpWebResponse = request.GetResponse()
+            response = request.GetResponse()
             Dim contentDisposition As String = response.Headers.[Get]("Content-Disposition")
             Dim contentType As String = response.Headers.[Get]("Content-Type")
             If contentDisposition Is Nothing Then contentDisposition = ""
@@ -274,6 +276,7 @@ Partial Public Class FrmGRAFIC_FILESD_NEW
                 PreviewWebSite(pathText)
             End If
         Catch ex As Exception
+            If response IsNot Nothing Then response.Close()
             cmbEXTENSION.Text = ""
             NoPreview("Предварительный просмотр документа недоступен" & vbNewLine & "(не удалось получить сведения о документе: " & ex.Message & ")")
         End Try
@@ -301,6 +304,7 @@ Partial Public Class FrmGRAFIC_FILESD_NEW
 
         Dim userExtension As String = cmbEXTENSION.Text()
         Dim fileExtension As String = ""
+        Dim response As Net.HttpWebResponse = Nothing
         Try
             Dim request As Net.HttpWebRequest = Net.WebRequest.Create(pathText)
             request.Credentials = Net.CredentialCache.DefaultCredentials
@@ -310,7 +314,7 @@ Partial Public Class FrmGRAFIC_FILESD_NEW
             request.Method = "GET"
             request.Timeout = 60000 '60 sec
             request.UserAgent = UserAgent
-            Dim response As Net.HttpWebResponse = request.GetResponse()
+            response = request.GetResponse()
             Dim contentDisposition As String = response.Headers.[Get]("Content-Disposition")
             Dim contentType As String = response.Headers.[Get]("Content-Type")
             If contentDisposition Is Nothing Then contentDisposition = ""
@@ -419,6 +423,7 @@ Partial Public Class FrmGRAFIC_FILESD_NEW
                 PreviewWebSite(pathText)
             End If
         Catch ex As Exception
+            If response IsNot Nothing Then response.Close()
             ' Unlike the detection pass, the type the user chose is left in the box.
             NoPreview("Предварительный просмотр документа недоступен" & vbNewLine & "(не удалось получить сведения о документе: " & ex.Message & ")")
         End Try
@@ -503,9 +508,8 @@ Partial Public Class FrmGRAFIC_FILESD_NEW
         Try
             tabsPreview.TabPages.Clear()
             tabsPreview.TabPages.Add(tabImage)
-            Using stream As New MemoryStream(data)
-                pbImage.Image = Image.FromStream(stream)
-            End Using
+            Dim stream As New MemoryStream(data)
+            pbImage.Image = Image.FromStream(stream)
             DefineImageSizeMode()
             pbImage.Show()
             Exit Sub
@@ -536,9 +540,8 @@ Partial Public Class FrmGRAFIC_FILESD_NEW
             tabsPreview.TabPages.Add(tabImage)
             ' Because all bytes are read first, no file handle stays open while the image is
             ' shown.
-            Using stream As New MemoryStream(File.ReadAllBytes(source))
-                pbImage.Image = Image.FromStream(stream)
-            End Using
+            Dim stream As New MemoryStream(File.ReadAllBytes(source))
+            pbImage.Image = Image.FromStream(stream)
             DefineImageSizeMode()
             pbImage.Show()
             Exit Sub
