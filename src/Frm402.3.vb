@@ -196,7 +196,7 @@ Partial Public Class Frm402
 
             cmd.Connection.Open()
             ErrCod = -999
-            ErrCod = cmd.ExecuteScalar()
+            ErrCod = If(cmd.ExecuteScalar(), -999)
 
             ' Only the listed codes count as failures. Any other value is treated as success.
             Select Case ErrCod
@@ -251,7 +251,7 @@ Partial Public Class Frm402
                     ' reopened for each bank.
                     cmd.Connection.Open()
                     ErrCod = -999
-                    ErrCod = cmd.ExecuteScalar()
+                    ErrCod = If(cmd.ExecuteScalar(), -999)
 
                     ' The codes here differ from the delete procedure's: here 20 is a write error
                     ' on F402, while there it is a delete error on F402_ALL.
