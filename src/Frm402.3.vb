@@ -305,11 +305,11 @@ Partial Public Class Frm402
 
         Dim resultInfo As ExecuteQueryInfo = Sql.ExecuteQuery(cmd)
 
-        ' A true Status means the check itself failed. It then returns True, so the calculation
-        ' goes on without the list of payments missing details.
+        ' A true Status means the check itself failed. It then returns False, so the user is asked
+        ' whether to go on rather than the fields counting as filled.
         If resultInfo.Status Then
             BCCAS.Message.Error(String.Format("Ошибка при контроле информации. Выполнение хранимой процедуры {0}.", cmd.CommandText), resultInfo.Error, Me.Text)
-            Return True
+            Return False
         Else
             Return resultInfo.DT.Rows.Count = 0
         End If
