@@ -680,6 +680,7 @@ Public Class Frm402ToExcel
         frmMonthDialog.ShowDialog()
         ' An empty result from the calendar leaves the current date text as it was.
         txtDREF_C.Text = IIf(frmMonthDialog.sDate.Trim.Length > 0, frmMonthDialog.sDate.Trim, txtDREF_C.Text)
+        frmMonthDialog.Dispose()
     End Sub
 
     Private Sub btnMonth_DREF_PO_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMonth_DREF_PO.Click
@@ -689,5 +690,6 @@ Public Class Frm402ToExcel
         frmMonthDialog.ShowDialog()
         ' An empty result from the calendar leaves the current date text as it was.
         txtDREF_PO.Text = IIf(frmMonthDialog.sDate.Trim.Length > 0, frmMonthDialog.sDate.Trim, txtDREF_PO.Text)
+        frmMonthDialog.Dispose()
     End Sub
 End Class
