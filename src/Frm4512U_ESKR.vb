@@ -661,7 +661,7 @@ Public Class Frm4512U_ESKR
     Private Sub GridDoc_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridDoc.CurrentCellChanged
         LbCount.Text = (IIf(GridDocCount = 0, "0",
                             (GridDoc.CurrentRowIndex + 1).ToString) & " / " & GridDocCount.ToString)
-        LbToolBar.Text = IIf(GridDocCount = 0, "",
+        LbToolBar.Text = If(GridDocCount = 0, "",
             GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "NAMER")).ToString.Trim)
     End Sub
 
