@@ -863,7 +863,13 @@ Public Class Frm4512U_ESKR_ARJ_KVIT
                 Exit Function
             End If
 
-            Dim fsKVITOK As New FileStream(sPathToKVITOK.Trim, FileMode.OpenOrCreate, FileAccess.Read)
+            Dim fsKVITOK As FileStream
+            Try
+                fsKVITOK = New FileStream(sPathToKVITOK.Trim, FileMode.OpenOrCreate, FileAccess.Read)
+            Catch ex As IOException
+                MsgBox("Ошибка при чтении файла с уведомлением:" & vbCrLf & sPathToKVITOK.Trim & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "Чтение файла с уведомлением.")
+                Exit Function
+            End Try
 
             ' The array is sized to the file length. For example, a 1200-byte file gives indices 0
             ' to 1199.
