@@ -102,7 +102,7 @@ Partial Public Class Frm4498U_ADD
                     Me.gbDocForReference.Enabled = False
 
                 End If
-                cmbResident.Focus()
+                cmbResident.Select()
             Else
 
                 Text = "Коррекция нарушения"
@@ -117,7 +117,7 @@ Partial Public Class Frm4498U_ADD
                 ' The client of an existing violation cannot be changed.
                 cmbResident.Enabled = False
                 btnFindResident.Enabled = False
-                cmbKOD_VAL.Focus()
+                cmbKOD_VAL.Select()
 
             End If
             tab4498U_D.SelectedTab = tabVIOLATION
