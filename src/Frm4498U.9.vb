@@ -325,6 +325,7 @@ Partial Public Class Frm4498U
         frm.ShowDialog()
         ' An empty result from the dialog leaves the field text as it was.
         tbDATE_VIOLATION_C.Text = IIf(frm.sDate.Trim.Length > 0, frm.sDate.Trim, tbDATE_VIOLATION_C.Text)
+        frm.Dispose()
     End Sub
 
     Private Sub btnMonth_DATE_VIOLATION_PO_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMonth_DATE_VIOLATION_PO.Click
@@ -332,6 +333,7 @@ Partial Public Class Frm4498U
         Dim frm As New FrmMonth(str, False)
         frm.ShowDialog()
         tbDATE_VIOLATION_PO.Text = IIf(frm.sDate.Trim.Length > 0, frm.sDate.Trim, tbDATE_VIOLATION_PO.Text)
+        frm.Dispose()
     End Sub
 
     Private Sub btnMonth_DATE_DEF_VIOLATION_C_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMonth_DATE_DEF_VIOLATION_C.Click
@@ -339,6 +341,7 @@ Partial Public Class Frm4498U
         Dim frm As New FrmMonth(str, False)
         frm.ShowDialog()
         tbDATE_DEF_VIOLATION_C.Text = IIf(frm.sDate.Trim.Length > 0, frm.sDate.Trim, tbDATE_DEF_VIOLATION_C.Text)
+        frm.Dispose()
     End Sub
 
     Private Sub btnMonth_DATE_DEF_VIOLATION_PO_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMonth_DATE_DEF_VIOLATION_PO.Click
@@ -346,6 +349,7 @@ Partial Public Class Frm4498U
         Dim frm As New FrmMonth(str, False)
         frm.ShowDialog()
         tbDATE_DEF_VIOLATION_PO.Text = IIf(frm.sDate.Trim.Length > 0, frm.sDate.Trim, tbDATE_DEF_VIOLATION_PO.Text)
+        frm.Dispose()
     End Sub
 
     Private Sub btnMonth_DATE_CRT_VIOLATION_C_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMonth_DATE_CRT_VIOLATION_C.Click
@@ -353,6 +357,7 @@ Partial Public Class Frm4498U
         Dim frm As New FrmMonth(str, False)
         frm.ShowDialog()
         tbDATE_CRT_VIOLATION_C.Text = IIf(frm.sDate.Trim.Length > 0, frm.sDate.Trim, tbDATE_CRT_VIOLATION_C.Text)
+        frm.Dispose()
     End Sub
 
     Private Sub btnMonth_DATE_CRT_VIOLATION_PO_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMonth_DATE_CRT_VIOLATION_PO.Click
@@ -360,6 +365,7 @@ Partial Public Class Frm4498U
         Dim frm As New FrmMonth(str, False)
         frm.ShowDialog()
         tbDATE_CRT_VIOLATION_PO.Text = IIf(frm.sDate.Trim.Length > 0, frm.sDate.Trim, tbDATE_CRT_VIOLATION_PO.Text)
+        frm.Dispose()
     End Sub
 
     ''' <summary>
