@@ -1621,7 +1621,7 @@ Public Class Frm664_KLIKO
     '------------------------------------------------------------------------
     Private Function ErrorForEdit(ByVal gBANK_ID As String, ByVal sYear As String, ByVal sMonth As String, ByVal cmbDec As ComboBox, ByVal D_BEG As String, ByVal D_END As String) As Boolean
         ' Runs the data checks for the chosen period and writes their findings to F664WARN.TXT in
-        ' the log folder. Returns True when at least one check found rows; the export runs either
+        ' the log folder. Returns True when a check found rows or failed; the export runs either
         ' way. In period mode it is called with an empty year and month and cmbDec set to Nothing,
         ' and these go to the procedures as NULL.
         Dim SQL_DataAdapter1 As System.Data.SqlClient.SqlDataAdapter
@@ -1931,10 +1931,11 @@ Public Class Frm664_KLIKO
 
         Catch sExc As Exception
             ' A failed check shows the message and skips the checks after it. Warnings already
-            ' written stay in the file and still count toward the result. gConString is the
-            ' connection shared by all these adapters and is closed here after the failure.
+            ' written stay in the file, and the result is True, as the checks did not all run.
+            ' gConString is the connection shared by all these adapters and is closed here.
             MsgBox("Ошибка при контроле информации." & vbNewLine & sExc.ToString, MsgBoxStyle.OkOnly)
             gConString.Close()
+            nError = True
         End Try
 
         ' Closed on both the normal and the failed path, before notepad opens the file.
