@@ -360,8 +360,9 @@ Partial Module IMPORT_EXPORT_DATA
                 ' False.
                 Dim tmp = DateSerial(Convert.ToInt32(pStr.Substring(0, 4)), Convert.ToInt32(pStr.Substring(5, 2)), Convert.ToInt32(pStr.Substring(8, 2)))
                 ' DateSerial rolls out-of-range parts over into the next month or year instead of
-                ' failing, so the month and day limits have to be tested here by hand.
-                If Convert.ToInt16(pStr.Substring(5, 2)) > 12 Or Convert.ToInt16(pStr.Substring(5, 2)) <= 0 Or Convert.ToInt16(pStr.Substring(8, 2)) > 31 Or Convert.ToInt16(pStr.Substring(8, 2)) <= 0 Or pStr.Trim.Length > 10 Then
+                ' failing, so the month and day limits have to be tested here by hand: a day past
+                ' the month's end, such as 2023-04-31, rolls over and no longer matches tmp.Day.
+                If Convert.ToInt16(pStr.Substring(5, 2)) > 12 Or Convert.ToInt16(pStr.Substring(5, 2)) <= 0 Or Convert.ToInt16(pStr.Substring(8, 2)) <> tmp.Day Or Convert.ToInt16(pStr.Substring(8, 2)) <= 0 Or pStr.Trim.Length > 10 Then
                     b = False
                 Else
                     StrDate = pStr.Substring(8, 2) & "." & pStr.Substring(5, 2) & "." & pStr.Substring(0, 4)
