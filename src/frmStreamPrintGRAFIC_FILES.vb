@@ -283,6 +283,7 @@ Public Class FrmStreamPrintGRAFIC_FILES
         ' The writer must exist before MakeStreamPrint, because failures are written to it row by
         ' row.
         Call StartWriteProtokol()
+        If sw Is Nothing Then Exit Sub
         MakeStreamPrint(PR_ShowProt)
         System.GC.Collect()
         CloseProtokol()
@@ -915,6 +916,8 @@ Public Class FrmStreamPrintGRAFIC_FILES
             Call WriteLine()
         Catch ex As Exception
             MsgError("Ошибка при подготовке протокола ошибок при потоковой печати графических образов документов: " & ex.Message.ToString, "Сообщение об ошибке")
+            CloseProtokol()
+            sw = Nothing
         End Try
     End Sub
 
