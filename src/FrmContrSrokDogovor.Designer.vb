@@ -220,7 +220,7 @@ Partial Class FrmContrSrokDogovor
         '
         'RadioBtnRaspred_Full
         '
-        Me.RadioBtnRaspred_Full.Checked = True
+        Me.RadioBtnRaspred_Full.Checked = False
         Me.RadioBtnRaspred_Full.ForeColor = System.Drawing.SystemColors.ControlText
         Me.RadioBtnRaspred_Full.Location = New System.Drawing.Point(16, 24)
         Me.RadioBtnRaspred_Full.Name = "RadioBtnRaspred_Full"
