@@ -35,6 +35,7 @@ Partial Module VK
         If VK.ExcelExt = "xls" Then
             ' The 65,536-row limit applies only to the xls format.
             If i > 65536 Then
+                ExcelApp.Quit()
                 BCCAS.Message.Information("Количество строк, возвращенных запросом, превышает 65 536." & vbNewLine & "MS Excel имеет ограничение - не более 65 536 строк.", "Укажите дополнительные условия для уменьшения количества строк, возвращаемых запросом.")
                 Exit Sub
             End If
@@ -47,9 +48,10 @@ Partial Module VK
         thrd = System.Threading.Thread.CurrentThread
         DateFormat = thrd.CurrentCulture.DateTimeFormat
         NumberFormat = thrd.CurrentCulture.NumberFormat
+        Dim OldCulture As System.Globalization.CultureInfo = thrd.CurrentCulture
         ' Excel COM calls made under some non-English thread cultures can fail, so the culture is
         ' switched to en-US while the user's own date and number formats are copied back in. The
-        ' thread keeps this culture after the method returns.
+        ' thread gets its own culture back at the end.
         thrd.CurrentCulture = New System.Globalization.CultureInfo("en-US")
         thrd.CurrentCulture.DateTimeFormat = DateFormat
         thrd.CurrentCulture.NumberFormat = NumberFormat
@@ -176,6 +178,7 @@ Partial Module VK
 
         '---------------------------
         ExcelApp.Visible = True
+        thrd.CurrentCulture = OldCulture
 
     End Sub
 
