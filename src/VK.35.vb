@@ -235,6 +235,7 @@ Partial Module VK
         ' A blank date from the dialog keeps the text already in the box. A non-blank date is
         ' stored trimmed.
         tbDate.Text = IIf(dtForm.sDate.Trim.Length > 0, dtForm.sDate.Trim, tbDate.Text)
+        dtForm.Dispose()
     End Sub
 
 
