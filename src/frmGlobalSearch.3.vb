@@ -233,6 +233,7 @@ Partial Public Class FrmGlobalSearch
 
         ' An empty result from the dialog keeps the trimmed text that was there before.
         tbDate.Text = If(frm.sDate.Trim.Length > 0, frm.sDate.Trim, tbDate.Text)
+        frm.Dispose()
     End Sub
 
     Private Sub ChangeLinkLocation(ByVal link As LinkLabel, ByVal button As Button)
