@@ -41,7 +41,7 @@ Partial Public Class FrmDOGOVOR_Credit
             End If
             If Not IsDBNull(DS_InPartner.Tables(0).Rows(resultIndex).Item("TYPE")) Then
                 tbTypeInPart1.Text = _
-                        DS_InPartner.Tables(0).Rows(resultIndex).Item("NAME_TYPE")
+                        DS_InPartner.Tables(0).Rows(resultIndex).Item("NAME_TYPE").ToString().Trim()
             End If
             ' Any non-null value checks the box, whatever that value is. Only DBNull leaves it
             ' unchecked. The flags PRIZ_PROLONG, F2_R3_G9 and CHECK_321P below follow the same
