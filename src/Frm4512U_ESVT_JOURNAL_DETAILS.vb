@@ -48,6 +48,7 @@ Public Class Frm4512U_ESVT_JOURNAL_DETAILS
         btnShowReplyInDB.Enabled = False
 
         FillFieldsARJFile()                                                             ' заполнение полей архивного файла ТД
+        If Me.IsDisposed Then Exit Sub
 
         FillGrid(0)                                                                         ' заполнение гридера
 
@@ -398,7 +399,7 @@ Public Class Frm4512U_ESVT_JOURNAL_DETAILS
     Private Sub GridDoc_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridDoc.CurrentCellChanged
         ' Выбор номера ЭСВТ в гридер
         LbCount.Text = IIf(GridDocCount = 0, "0", (GridDoc.CurrentRowIndex + 1).ToString) & " / " & GridDocCount.ToString
-        LbNAMER.Text = IIf(GridDocCount = 0, "", GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "NAMER")).ToString.Trim) ' ЭСВТ
+        LbNAMER.Text = If(GridDocCount = 0, "", GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "NAMER")).ToString.Trim) ' ЭСВТ
         FillFieldsCurEM()
     End Sub
 
@@ -469,7 +470,7 @@ Public Class Frm4512U_ESVT_JOURNAL_DETAILS
                 ' after REPLY_FILENAME. Both paths then point at that copy, so btnShowReplyInDB
                 ' opens it and a later SaveEM sends the same bytes back as @REPLY.
                 MyArray = DS.Tables(0).Rows(CurRowInDS(GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "NPP_ID"))))("REPLY")
-                MyFileSize = UBound(MyArray)
+                MyFileSize = MyArray.Length
 
                 ' Получение временного файла
 
@@ -758,7 +759,7 @@ Public Class Frm4512U_ESVT_JOURNAL_DETAILS
                 ' The file is read whole into MyData, which is sent as @REPLY together with the
                 ' bare file name.
                 Dim stream As New System.IO.FileStream(strFULLNAME_FILE_FOR_DB.Trim, System.IO.FileMode.OpenOrCreate, System.IO.FileAccess.Read)
-                ReDim MyData(CInt(stream.Length))
+                ReDim MyData(CInt(stream.Length) - 1)
                 Try
                     stream.Read(MyData, 0, CInt(stream.Length))    ' имя массива, с какого элемента (отсчет идет с 0) и кол-во элементов
                 Catch ex As IO.IOException
@@ -1027,6 +1028,7 @@ Public Class Frm4512U_ESVT_JOURNAL_DETAILS
         ' selected.
         Dim frm4512U_Kvit As New Frm4512U_ESVT_KVIT
         frm4512U_Kvit.ShowDialog()
+        frm4512U_Kvit.Dispose()
         If GridDoc.CurrentRowIndex >= 0 Then
             FillGrid(GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, tsColumnsCount, "NPP_ID")))
         Else
