@@ -24,6 +24,7 @@ Public Class Frm4512U_ESVT_JOURNAL_KVIT_RECEIVE
     Private strFULLNAME_FILE_FROM_DB_TEMP As String = ""  'полное имя временного файла, в котором лежит
                                                           'квитанция из БД
     Private strFULLNAME_FILE_FOR_DB As String = ""  'полное имя временного файла, в который загружается файл с отчетом
+    Private DeleteReplyOK As Boolean = False
 
     Private DS As New DataSet
 
@@ -404,7 +405,7 @@ Public Class Frm4512U_ESVT_JOURNAL_KVIT_RECEIVE
 
     Private Sub GridDoc_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridDoc.CurrentCellChanged
         LbCount.Text = IIf(GridDocCount = 0, "0", (GridDoc.CurrentRowIndex + 1).ToString) & " / " & GridDocCount.ToString
-        LbNAMER.Text = IIf(GridDocCount = 0, "", GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, _
+        LbNAMER.Text = If(GridDocCount = 0, "", GridDoc.Item(GridDoc.CurrentRowIndex, GetColNumberByName(ts, _
             tsColumnsCount, "NAMER")).ToString.Trim)
         FillFieldsCurEM()
     End Sub
@@ -648,8 +649,9 @@ Public Class Frm4512U_ESVT_JOURNAL_KVIT_RECEIVE
         ' between them.
         If DR = Windows.Forms.DialogResult.Yes Then
             'Удаление из базы данных файла квитанции из ФНС
+            DeleteReplyOK = False
             DeleteReplyFromDB()
-            SetStatusForES()
+            If DeleteReplyOK Then SetStatusForES()
         End If
 
     End Sub
@@ -730,6 +732,7 @@ Public Class Frm4512U_ESVT_JOURNAL_KVIT_RECEIVE
                 Case 0
                     '                 Update successfull
                     strFULLNAME_FILE_FOR_DB = ""
+                    DeleteReplyOK = True
 
                 Case 10
                     MsgError("Ошибка при удалении из базы данных файла с квитанцией из ФНС России.", "Удаление из базы данных файла с квитанцией из ФНС России")
