@@ -343,11 +343,12 @@ Public Class Frm4512U_ESVT_ARJ_KVIT
                         End If
 
                         'идентификатор оператора (тэг <OPER>)
-                        strValue = GetValueFromXML(fi.FullName, "OPER", _boolFileRead)
+                        Dim OptionalTagOK As Boolean = True
+                        strValue = GetValueFromXML(fi.FullName, "OPER", OptionalTagOK)
                         If strValue.Trim.Length > 0 Then row.Item("OPER") = strValue
 
                         'Телефон оператора (тэг <TEL_OPER>)
-                        strValue = GetValueFromXML(fi.FullName, "TEL_OPER", _boolFileRead)
+                        strValue = GetValueFromXML(fi.FullName, "TEL_OPER", OptionalTagOK)
                         If strValue.Trim.Length > 0 Then row.Item("TEL_OPER") = strValue
 
                         ' GetValueFromXML clears _boolFileRead when a file cannot be parsed or a
