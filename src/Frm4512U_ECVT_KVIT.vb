@@ -276,7 +276,7 @@ Public Class Frm4512U_ECVT_KVIT
                 ' Only files whose trimmed name starts with FC, EC or NC and passes IsFormatKVIT
                 ' with length 55 are considered. Anything else in the folder is skipped without a
                 ' message.
-                If (oFiles.Name.ToString.Trim.Substring(0, 2) = "FC" Or oFiles.Name.ToString.Trim.Substring(0, 2) = "EC" Or oFiles.Name.ToString.Trim.Substring(0, 2) = "NC") And IsFormatKVIT(oFiles.Name.ToString.Trim, oFiles.Extension, 55) Then
+                If (oFiles.Name.ToString.Trim.StartsWith("FC", StringComparison.Ordinal) Or oFiles.Name.ToString.Trim.StartsWith("EC", StringComparison.Ordinal) Or oFiles.Name.ToString.Trim.StartsWith("NC", StringComparison.Ordinal)) And IsFormatKVIT(oFiles.Name.ToString.Trim, oFiles.Extension, 55) Then
                     'Проверяем Признак квитанции и регистрационный номер банка в имени файла
                     If oFiles.Name.ToString.Trim.Substring(21, 1) <> "5" And oFiles.Name.ToString.Trim.Substring(21, 1) <> "6" And oFiles.Name.ToString.Trim.Substring(25, 9).Replace("_", "/") = gBankRegNumber Then
                         'проверяем ЧИТАЕМОСТЬ XML-файла с квитанцией
