@@ -395,10 +395,8 @@ Partial Public Class Frm788P_ES_JOURNAL_DETAILS
 			If Not IsDBNull(DS.Tables(0).Rows(CurRowInDS(GridDoc.Item(GridDoc.CurrentRowIndex, TSGrids.GetColNumberByName(ts, tsColumnsCount, "NPP_ID"))))("REPLY")) Then
 				Dim strNPP_FILENAME As String = ""
 				Dim B() As Byte = CType(DS.Tables(0).Rows(CurRowInDS(GridDoc.Item(GridDoc.CurrentRowIndex, TSGrids.GetColNumberByName(ts, tsColumnsCount, "NPP_ID"))))("REPLY"), Byte())
-				' UBound is the last index, not the length, so one byte fewer than the array holds
-				' is written. A 101-byte stored reply (100-byte file plus the zero byte added in
-				' SaveEM) writes back exactly 100 bytes.
-				Dim UB As Long = UBound(B)
+				' The whole stored reply is written back.
+				Dim UB As Long = B.Length
 				strNPP_FILENAME = BCCAS.SpecialDirectory.CreateTempFile(GridDoc.Item(GridDoc.CurrentRowIndex, TSGrids.GetColNumberByName(ts, tsColumnsCount, "REPLY_FILENAME")).ToString)
 				' An empty name means no temporary file was made, and nothing is written.
 				If strNPP_FILENAME.Length Then
@@ -609,9 +607,8 @@ Partial Public Class Frm788P_ES_JOURNAL_DETAILS
 		'=================
 		If strFULLNAME_FILE_FOR_DB.Trim().Length > 0 Then
 			Dim FSTR As FileStream = New FileStream(strFULLNAME_FILE_FOR_DB.Trim, System.IO.FileMode.OpenOrCreate, System.IO.FileAccess.Read)
-			' ReDim B(n) makes n + 1 elements, so the last byte stays 0. A 100-byte file gives 101
-			' elements (indexes 0 to 100), and all 101 bytes are sent as @REPLY.
-			ReDim B(CInt(FSTR.Length))
+			' ReDim B(n - 1) makes exactly n elements, so the file is sent as it is as @REPLY.
+			ReDim B(CInt(FSTR.Length) - 1)
 			Try
 				FSTR.Read(B, 0, FSTR.Length)
 			Catch e_IO As IOException

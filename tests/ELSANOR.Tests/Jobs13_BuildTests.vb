@@ -421,8 +421,8 @@ Public Class Jobs13_BuildTests
             Common.gPathToES788P_KVIT = kept(4)
         End Try
         Assert.Equal("В базе данных есть файл с Квитанцией: " & Path.GetFileName(receipt), stored)
-        ' The window writes back one byte fewer than it holds (the closing zero its own Save adds).
-        Assert.Equal(receiptBytes.Take(receiptBytes.Length - 1), writtenBack)
+        ' The window writes back the stored receipt as it was received.
+        Assert.Equal(receiptBytes, writtenBack)
         ' Saved twice, the second time from the temp copy of the stored notice, the notice stays as the file was.
         Assert.Equal(File.ReadAllBytes(notice), storedNotice)
         Assert.Equal("1/0/1/0", counts)
