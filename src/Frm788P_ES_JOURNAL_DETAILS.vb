@@ -814,11 +814,11 @@ Partial Public Class Frm788P_ES_JOURNAL_DETAILS
 	End Sub
 	'#############################################################################
 	Private Sub LblImageInDB_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles LblImageInDB.TextChanged
-		' The label text is the signal for a stored reply: non-empty enables viewing and deleting
-		' it.
+		' The label text is the signal for a stored reply: non-empty enables viewing it, and
+		' deleting it for users other than audit users.
 		If LblImageInDB.Text.Trim().Length > 0 Then
 			btnShowReplyInDB.Enabled = True
-			btnDelReplyInDB.Enabled = True
+			btnDelReplyInDB.Enabled = Not BCCAS.Current.User.IsAUDIT
 		Else
 			btnShowReplyInDB.Enabled = False
 			btnDelReplyInDB.Enabled = False
