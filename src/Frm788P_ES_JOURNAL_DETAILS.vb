@@ -745,6 +745,10 @@ Partial Public Class Frm788P_ES_JOURNAL_DETAILS
 	Private Sub MnuColorOff_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuColorOff.Click
 		' Takes effect on the refresh below. The menu text is updated on the next Popup.
 		Priz_Color = Not Priz_Color
+		' The column styles keep the flag they were built with, so each gets the new one.
+		For Each cs As DataGridColumnStyle In ts.GridColumnStyles
+			If TypeOf cs Is ClsStyle4512U_JOURNALD Then CType(cs, ClsStyle4512U_JOURNALD).Style4512U_JOURNALD("STATUS_CHECK", GridDoc, Priz_Color)
+		Next
 		GridDoc.Refresh()
 	End Sub
 	Private Sub MnuSaveStatusOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuSaveStatusOK.Click
