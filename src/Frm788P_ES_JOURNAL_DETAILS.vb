@@ -356,8 +356,11 @@ Partial Public Class Frm788P_ES_JOURNAL_DETAILS
 
 	'#############################################################################
 	Private Sub FillFieldsCurEM()
-		' Reset first so that an empty grid leaves no message id for Paint to restore.
+		' Reset first so that an empty grid leaves no message id for Paint to restore, and no
+		' reply file of another row is saved for this one.
 		CurrentNPP_ID = 0
+		strFULLNAME_FILE_FROM_DB_TEMP = ""
+		strFULLNAME_FILE_FOR_DB = ""
 		If GridDoc.CurrentRowIndex >= 0 And GridDocCount > 0 Then
 			CurrentNPP_ID = GridDoc.Item(GridDoc.CurrentRowIndex, TSGrids.GetColNumberByName(ts, tsColumnsCount, "NPP_ID"))
 			' The combo box order is 0 pending (NULL), 1 rejected ("1"), 2 accepted ("0"). Any
