@@ -69,7 +69,7 @@ Partial Public Class FrmGTD_ES
         Else
             ReDim ByteArr(0)
             Dim MyFileStream As New System.IO.FileStream(StrFilePath, IO.FileMode.OpenOrCreate, IO.FileAccess.Read)
-            ReDim ByteArr(MyFileStream.Length)
+            ReDim ByteArr(MyFileStream.Length - 1)
             Dim MyByteSize As Long
             Try
                 MyByteSize = MyFileStream.Read(ByteArr, 0, MyFileStream.Length)

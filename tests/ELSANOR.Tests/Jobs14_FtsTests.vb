@@ -75,6 +75,7 @@ Public Class Jobs14_FtsTests
         End Using
         Dim foreign = GtdEs(esDir, nEs, "2000", nPc, inn)
         Dim ours = GtdEs(esDir, nEs + 1, "1000", nPc, inn)
+        Dim oursBytes = File.ReadAllBytes(Path.Combine(esDir, ours))
         Dim listed As New List(Of String)
         Dim main = MainWindow()
         Dim kept = {Common.gPathFromFTS_1459PP_EM, Common.gPathToFTS_1459PP_KVIT, Common.gPathProtokol}
@@ -115,6 +116,8 @@ Public Class Jobs14_FtsTests
         Dim ourRow = details.Single(Function(r) r("NFILE_ESDT").ToString() = ours)
         Dim foreignRow = details.Single(Function(r) r("NFILE_ESDT").ToString() = foreign)
         Assert.Equal(nPc, CStr(ourRow("N_PC")))
+        ' The ES is stored as its file, byte for byte.
+        Assert.Equal(oursBytes, CType(ourRow("ES_FILE"), Byte()))
         ' Our ES is recorded as accepted, the other's as not.
         Assert.Equal({"0", "1"}, {CStr(ourRow("REZ_ESDT")), CStr(foreignRow("REZ_ESDT"))})
         ' The DT of the right bank's ES is stored; the other's errors are kept instead.
