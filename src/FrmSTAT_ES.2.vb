@@ -66,10 +66,10 @@ Partial Public Class FrmSTAT_ES
 
         '1. Чтение файла
         Dim arrByte(0) As Byte
-        ' ReDim sets an upper bound, so the array holds Length + 1 bytes and the last byte stays
-        ' zero. These raw bytes are what ES_FILE stores.
+        ' ReDim sets an upper bound, so Length - 1 gives exactly Length bytes. These raw bytes are
+        ' what ES_FILE stores.
         Dim fsFileXML As New FileStream(sPathAndFileName, System.IO.FileMode.OpenOrCreate, FileAccess.Read)
-        ReDim arrByte(fsFileXML.Length)
+        ReDim arrByte(fsFileXML.Length - 1)
         Try
             fsFileXML.Read(arrByte, 0, fsFileXML.Length)
         Catch exWrite As IOException

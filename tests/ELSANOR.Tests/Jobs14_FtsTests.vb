@@ -170,6 +170,7 @@ Public Class Jobs14_FtsTests
         End Using
         Dim foreign = StatEs(esDir, nEs, "2000", nPc)
         Dim ours = StatEs(esDir, nEs + 1, "1000", nPc)
+        Dim oursBytes = File.ReadAllBytes(Path.Combine(esDir, ours))
         ' A later ES of the FTS about the same form (its registration number) changes the PD the first one added.
         Dim corrected = StatEs(esDir, nEs + 2, "1000", nPc, nEs + 1)
         ' A form of a new number annulling that one changes the same PD.
@@ -208,6 +209,7 @@ Public Class Jobs14_FtsTests
         Dim ourRow = details.Single(Function(r) r("NFILE_ESSF").ToString() = ours)
         Dim foreignRow = details.Single(Function(r) r("NFILE_ESSF").ToString() = foreign)
         Assert.Equal({"0", "1"}, {CStr(ourRow("REZ_ESSF")), CStr(foreignRow("REZ_ESSF"))})
+        Assert.Equal(oursBytes, CType(ourRow("ES_FILE"), Byte()))
         Assert.Equal(New String() {}, Rows(db.ConnectionString(), "STAT_ES_ERROR_SELECT", "@STAT_ARJ_FTS_DETAILS_ID", ourRow("STAT_ARJ_FTS_DETAILS_ID")).Rows.Cast(Of DataRow).Select(Function(r) r("KOD").ToString()).ToArray())
         Assert.Equal({"16"}, Rows(db.ConnectionString(), "STAT_ES_ERROR_SELECT", "@STAT_ARJ_FTS_DETAILS_ID", foreignRow("STAT_ARJ_FTS_DETAILS_ID")).Rows.Cast(Of DataRow).Select(Function(r) r("KOD").ToString()).ToArray())
         ' The statistical form of the right bank's ES is stored for the UK of its number and that UK's client, with its G10
