@@ -451,7 +451,7 @@ Node_Exit:
             Exit Function
         Else
             Dim FL_from As New FileStream(sPathToKVITOK.Trim, FileMode.OpenOrCreate, FileAccess.Read)
-            ReDim bytezero(FL_from.Length)
+            ReDim bytezero(FL_from.Length - 1)
             Try
                 FL_from.Read(bytezero, 0, FL_from.Length)
             Catch exc As IOException

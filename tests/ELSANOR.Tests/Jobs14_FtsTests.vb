@@ -345,6 +345,7 @@ Public Class Jobs14_FtsTests
         Dim saved = Rows(db.ConnectionString(), "GTD_ARJ_BANK_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("GTD_ARJ_BANK_ID").ToString() = CStr(id))
         Assert.Equal("1", CStr(saved("STATUS_CHECK")))
         Assert.Equal(notice, CStr(saved("KVIT_FILENAME")))
+        Assert.Equal(File.ReadAllBytes(Path.Combine(uvDir, Date.Today.ToString("dd.MM.yyyy"), notice)), CType(saved("KVIT"), Byte()))
         ' The bank's other archive keeps no notice.
         Assert.Equal("", Rows(db.ConnectionString(), "GTD_ARJ_BANK_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("GTD_ARJ_BANK_ID").ToString() = CStr(other))("KVIT_FILENAME").ToString())
         Assert.False(File.Exists(Path.Combine(uvDir, notice)))
