@@ -388,9 +388,9 @@ Public Class FrmSTAT_ARJ_KVITOK
         End If
 
         Dim f As New FileStream(sPathToKVITOK.Trim, FileMode.OpenOrCreate, FileAccess.Read)
-        ' VB array bounds are inclusive, so a 1000-byte file gives a 1001-byte buffer. Its last
-        ' byte stays zero and is sent in @KVIT.
-        ReDim fl(CType(f.Length, Integer))
+        ' VB array bounds are inclusive, so the bound is Length - 1 and a 1000-byte file gives a
+        ' 1000-byte buffer, sent in @KVIT.
+        ReDim fl(CType(f.Length, Integer) - 1)
         Try
             f.Read(fl, 0, f.Length)
         Catch Ex As System.IO.IOException

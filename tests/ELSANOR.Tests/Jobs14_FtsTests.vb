@@ -426,6 +426,7 @@ Public Class Jobs14_FtsTests
         Dim id = Insert(db.ConnectionString(), "STAT_ARJ_BANK_INSERT", "@STAT_ARJ_BANK_ID", "@ARJFILENAME", arj & ".arj", "@NUM_F", 1, "@DATE_F", Date.Today, "@STATUS_CHECK", 0)
         Dim notice = "UV" & arj & ".xml"
         File.WriteAllText(Path.Combine(uvDir, notice), "Архивный файл " & arj & ".arj" & vbCrLf & "Результат: принят" & vbCrLf, Text.Encoding.GetEncoding(1251))
+        Dim noticeBytes = File.ReadAllBytes(Path.Combine(uvDir, notice))
         Dim shown As String = Nothing, receipts = NewFolder("kvit_"), listed As New List(Of String)
         ' The receipt refusing an FTS archive that Приём ЭС kept, listed in this archive by «Формирование архивных файлов»;
         ' another kept receipt, in no list of it.
@@ -468,6 +469,7 @@ Public Class Jobs14_FtsTests
         End Try
         Assert.Equal("1", shown)
         Assert.Equal(notice, CStr(Rows(db.ConnectionString(), "STAT_ARJ_BANK_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("FILE_ID").ToString() = CStr(id))("KVIT_FILENAME")))
+        Assert.Equal(noticeBytes, CType(Rows(db.ConnectionString(), "STAT_ARJ_BANK_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("FILE_ID").ToString() = CStr(id))("KVIT"), Byte()))
         ' «Да» restores the archive's receipt into the receipts folder, byte for byte, and the grid lists it.
         Assert.Equal({kvit}, Directory.GetFiles(receipts).Select(Function(x) Path.GetFileName(x)).ToArray())
         Assert.Equal(Text.Encoding.ASCII.GetBytes("<KVIT_ESSF_ARJ/>"), File.ReadAllBytes(Path.Combine(receipts, kvit)))
