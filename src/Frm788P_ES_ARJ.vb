@@ -644,17 +644,6 @@ Public Class Frm788P_ES_ARJ
 
     End Function
 
-    Private Sub DeleteTempFolders(ByVal ParamArray aFolders() As String)
-        For Each sFolder As String In aFolders
-            Try
-                If System.IO.Directory.Exists(sFolder) Then
-                    My.Computer.FileSystem.DeleteDirectory(sFolder, FileIO.DeleteDirectoryOption.DeleteAllContents)
-                End If
-            Catch ex As Exception
-            End Try
-        Next
-    End Sub
-
     ''' <summary>
     ''' On failure it shows the error, returns False and leaves pSize as it was.
     ''' </summary>

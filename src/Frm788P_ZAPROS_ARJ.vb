@@ -636,17 +636,6 @@ Public Class Frm788P_ZAPROS_ARJ
 
     End Function
 
-    Private Sub DeleteTempFolders(ByVal sPath1 As String, ByVal sPath2 As String)
-        Try
-            My.Computer.FileSystem.DeleteDirectory(sPath1, FileIO.DeleteDirectoryOption.DeleteAllContents)
-        Catch ex As Exception
-        End Try
-        Try
-            My.Computer.FileSystem.DeleteDirectory(sPath2, FileIO.DeleteDirectoryOption.DeleteAllContents)
-        Catch ex As Exception
-        End Try
-    End Sub
-
     ''' <summary>
     ''' Returns False after showing the error, and pSize is then left as passed in.
     ''' </summary>

@@ -249,6 +249,19 @@ Partial Module VK
 
     End Function
 
+    ' Deletes the given temp folders with their contents; a folder that is missing or cannot be
+    ' deleted is left as it is.
+    Sub DeleteTempFolders(ByVal ParamArray aFolders() As String)
+        For Each sFolder As String In aFolders
+            Try
+                If System.IO.Directory.Exists(sFolder) Then
+                    My.Computer.FileSystem.DeleteDirectory(sFolder, FileIO.DeleteDirectoryOption.DeleteAllContents)
+                End If
+            Catch ex As Exception
+            End Try
+        Next
+    End Sub
+
     Function AddFolderToArjArchive(ByVal arjArchivePath As String, ByVal folderPath As String, _
                                    Optional ByVal arjSize As Long = 0, Optional ByVal fileMask As String = "", _
                                    Optional ByRef volumeCount As Integer = 0, Optional ByRef volume As List(Of String) = Nothing, _
