@@ -404,8 +404,7 @@ Exit_:
             cmd.Connection.Open()
 
             RC = -999
-            Dim oRC As Object = cmd.ExecuteScalar ' Выполняется только одна строка
-            If oRC IsNot Nothing Then RC = oRC
+            RC = If(cmd.ExecuteScalar, -999) ' Выполняется только одна строка
 
             ' Codes 10-60 mean the delete from print tables R1-R6 failed. Codes 120-620 mean the
             ' insert into those tables failed.

@@ -660,8 +660,7 @@ Partial Public Class Frm664
                 .CommandTimeout = gCommandTimeout
                 .Connection.Open()
                 Ret_Code = -999
-                Dim oRet As Object = .ExecuteScalar
-                If oRet IsNot Nothing Then Ret_Code = CInt(oRet)
+                Ret_Code = If(.ExecuteScalar, -999)
             End With
 
             ' Codes not listed, including 0, leave the result True.

@@ -62,8 +62,7 @@ Partial Public Class Frm664
             myCommand.Connection.Open()
 
             myReturnN = -999
-            Dim myScalar As Object = myCommand.ExecuteScalar()
-            If myScalar IsNot Nothing Then myReturnN = myScalar
+            myReturnN = If(myCommand.ExecuteScalar(), -999)
 
             ' Each listed code names the table where the procedure failed. Any code not listed
             ' here leaves the function returning True with no message.
@@ -157,8 +156,7 @@ Partial Public Class Frm664
             myCommand.Connection.Open()
 
             myReturnN = -999
-            Dim myScalar As Object = myCommand.ExecuteScalar()
-            If myScalar IsNot Nothing Then myReturnN = myScalar
+            myReturnN = If(myCommand.ExecuteScalar(), -999)
 
             Select Case myReturnN
                 Case 0
@@ -265,8 +263,7 @@ Partial Public Class Frm664
             myCommand.Connection.Open()
 
             myReturnN = -999
-            Dim myScalar As Object = myCommand.ExecuteScalar()
-            If myScalar IsNot Nothing Then myReturnN = myScalar
+            myReturnN = If(myCommand.ExecuteScalar(), -999)
 
             Select Case myReturnN
                 Case 0
@@ -357,8 +354,7 @@ Partial Public Class Frm664
             myCommand.Connection.Open()
 
             myReturnN = -999
-            Dim myScalar As Object = myCommand.ExecuteScalar()
-            If myScalar IsNot Nothing Then myReturnN = myScalar
+            myReturnN = If(myCommand.ExecuteScalar(), -999)
 
             Select Case myReturnN
                 Case 0
@@ -477,8 +473,7 @@ Partial Public Class Frm664
             myCommand.Connection.Open()
 
             myReturnN = -999
-            Dim myScalar As Object = myCommand.ExecuteScalar()
-            If myScalar IsNot Nothing Then myReturnN = myScalar
+            myReturnN = If(myCommand.ExecuteScalar(), -999)
 
             Select Case myReturnN
                 Case 0

@@ -146,6 +146,11 @@ Friend Module Jobs
         End Try
     End Sub
 
+    ''' <summary>The rows of a journal window's list (its DS).</summary>
+    Public Function DsRows(f As Form) As List(Of DataRow)
+        Return CType(f.GetType().GetField("DS", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), DataSet).Tables(0).Rows.Cast(Of DataRow).ToList()
+    End Function
+
     Public Function Rows(connection As String, procedure As String, ParamArray values As Object()) As DataTable
         Using con As New SqlConnection(connection)
             con.Open()

@@ -19,11 +19,6 @@ Public Class Jobs13_BuildTests
         Return folder
     End Function
 
-    ''' <summary>The rows of a journal window's list (its DS).</summary>
-    Private Shared Function DsRows(f As Form) As List(Of DataRow)
-        Return CType(f.GetType().GetField("DS", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), DataSet).Tables(0).Rows.Cast(Of DataRow).ToList()
-    End Function
-
     ''' <summary>An archive journal's row of the archive made current: its DATE_O as the row and as the journal's field show it.</summary>
     Private Shared Function Shown(f As Form, grid As DataGrid, dateO As TextBox, arj As String) As String
         Dim rows = DsRows(f)

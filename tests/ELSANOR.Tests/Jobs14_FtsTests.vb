@@ -705,7 +705,7 @@ Public Class Jobs14_FtsTests
             AsAuditor(Sub()
                           Using answers = New ModalAnswers().Answer(Of Frm172U_ES_JOURNAL)(
                               Sub(f)
-                                  Dim rows = CType(GetType(Frm172U_ES_JOURNAL).GetField("DS", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), DataSet).Tables(0).Rows.Cast(Of DataRow).ToList()
+                                  Dim rows = DsRows(f)
                                   For Each n In {other, id}
                                       f.GridDoc.CurrentRowIndex = rows.FindIndex(Function(r) CInt(r("FILE_ID")) = n)
                                   Next

@@ -86,7 +86,7 @@ Public Class Jobs_S8_ArchivesTests
             AsAuditor(Sub()
                           Using answers = New ModalAnswers().Answer(Of Frm788P_ZAPROS_JOURNAL)(
                               Sub(f)
-                                  Dim rows = CType(f.GetType().GetField("DS", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), DataSet).Tables(0).Rows.Cast(Of DataRow).ToList()
+                                  Dim rows = DsRows(f)
                                   For Each a In {made(1), made(0)}
                                       f.GridDoc.CurrentRowIndex = rows.FindIndex(Function(r) CStr(r("ARJ_FILENAME")) = a)
                                   Next
