@@ -63,6 +63,7 @@ Partial Public Class FrmGRAFIC_FILESD_NEW
 			End If
 		ElseIf Not (rbSaveFile.Checked And _PIC IsNot Nothing) Then
 			MsgBox("Не указан способ хранения информации.", , Me.Text)
+			Return False
 		End If
 		Dim extension As String = cmbEXTENSION.Text.Trim.ToUpper
 		' An empty type only asks for confirmation. The save then sends NULL for the extension.
