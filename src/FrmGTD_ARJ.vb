@@ -338,7 +338,7 @@ Public Class FrmGTD_ARJ
         ' because Check has already rejected an empty value or one not above 0.
         sNumKvit = CInt(tbNUM_F.Text.Trim)
         IntKolKvit = 0
-        LbToolBar.Text = "Проверка и архивирование " & (UBound(sFileNameKvitToArchive) - 1).ToString & _
+        LbToolBar.Text = "Проверка и архивирование " & UBound(sFileNameKvitToArchive).ToString & _
                          " выбранных квитанций ..."
         System.Windows.Forms.Application.DoEvents()
 
@@ -455,7 +455,7 @@ Public Class FrmGTD_ARJ
 
                 IntKolKvit = 0
                 sNumKvit += 1
-                LbToolBar.Text = "Проверено и добавлено в архив " & ii.ToString & " из " & (UBound(sFileNameKvitToArchive) - 1).ToString & _
+                LbToolBar.Text = "Проверено и добавлено в архив " & (ii + 1).ToString & " из " & UBound(sFileNameKvitToArchive).ToString & _
                                  " выбранных квитанций ..."
                 System.Windows.Forms.Application.DoEvents()
             End If
