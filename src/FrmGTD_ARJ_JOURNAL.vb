@@ -227,7 +227,7 @@ Public Class FrmGTD_ARJ_JOURNAL
 
         If Check() Then
             ' The combo index is the stored status code: 0 sent, 1 accepted, 2 not accepted. With
-            ' nothing selected, the string "NULL" is passed on as the value.
+            ' nothing selected, the string "NULL" is passed on and stored as a database null.
             Select Case Me.cmbSTATUS.SelectedIndex
                 Case 0
                     sSTATUS = "0"
@@ -280,7 +280,7 @@ Public Class FrmGTD_ARJ_JOURNAL
             With comm_DataAdapter.SelectCommand.Parameters
                 .AddWithValue("@BANK_ID", Common.gBANK_ID)
                 .AddWithValue("@GTD_ARJ_BANK_ID", CInt(GridDoc.CurrentRow.Cells("FILE_ID").FormattedValue.ToString))
-                .AddWithValue("@STATUS_CHECK", pSTATUS)
+                .AddWithValue("@STATUS_CHECK", If(pSTATUS = "NULL", CObj(DBNull.Value), pSTATUS))
                 .AddWithValue("@PRIM", If(Me.tbPRIM.Text.Trim.Length = 0, CObj(DBNull.Value), Me.tbPRIM.Text.Trim))
                 .AddWithValue("@DATE_O", BCCAS.Convert.[Date].FromString(Me.tbDATE_O.Text.Trim, "dd.MM.yyyy"))
                 .AddWithValue("@UID", BCCAS.Current.User.UID)
