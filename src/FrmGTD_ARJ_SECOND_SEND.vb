@@ -820,7 +820,7 @@ Public Class FrmGTD_ARJ_SECOND_SEND
 
                 sKvitName = DS_GTD_DR.Tables(0).Rows(i).Item("KVIT_FILENAME")
                 sKvitPath = TbFilePathToKVIT.Text.Trim & "\" & sKvitName
-                Dim fs As New System.IO.FileStream(sKvitPath, System.IO.FileMode.OpenOrCreate, System.IO.FileAccess.Write)
+                Dim fs As New System.IO.FileStream(sKvitPath, System.IO.FileMode.Create, System.IO.FileAccess.Write)
                 Try
                     fs.Write(bArr, 0, CInt(lLen) + 1)
                 Catch exp As System.IO.IOException
@@ -841,7 +841,7 @@ Public Class FrmGTD_ARJ_SECOND_SEND
 
                 sKvitName = DS_GTD_DR_DETAILS.Tables(0).Rows(i).Item("KVIT_FILENAME")
                 sKvitPath = TbFilePathToKVIT.Text.Trim & "\" & sKvitName
-                Dim fs As New System.IO.FileStream(sKvitPath, System.IO.FileMode.OpenOrCreate, System.IO.FileAccess.Write)
+                Dim fs As New System.IO.FileStream(sKvitPath, System.IO.FileMode.Create, System.IO.FileAccess.Write)
                 Try
                     fs.Write(bArr, 0, CInt(lLen) + 1)
                 Catch exp As System.IO.IOException

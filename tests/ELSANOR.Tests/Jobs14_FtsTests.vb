@@ -388,6 +388,8 @@ Public Class Jobs14_FtsTests
                 Insert(db.ConnectionString(), "GTD_ARJ_FTS_DETAILS_UPDATE", "@RC", "@GTD_ARJ_FTS_DETAILS_ID", es, "@KVIT_FILEPATH", Path.Combine(Path.GetTempPath(), name), "@KVIT_FILENAME", name, "@KVIT", Text.Encoding.ASCII.GetBytes("<KVIT_ESDT_BNK/>"))
             Next
             Insert(db.ConnectionString(), "GTD_ARJ_BANK_DETAILS_INSERT", "@RC", "@GTD_ARJ_BANK_ID", kept, "@FILENAME", kvit)
+            ' The receipts folder already holds a longer file of that name: it is replaced whole.
+            File.WriteAllBytes(Path.Combine(receipts, kvit), Enumerable.Repeat(CByte(AscW("x"c)), 100).ToArray())
             Using answers = New ModalAnswers().Answer(Of FrmGTD_ARJ_JOURNAL)(
                 Sub(f)
                     f.GridDoc.CurrentCell = f.GridDoc.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("FILE_ID").Value) = kept).Cells("ARJFILENAME")
