@@ -126,6 +126,7 @@ Partial Public Class FrmGTD_ES
 
         Catch ex As Exception
             Try
+                fs.Close()
                 Kill(KvitDir)
             Catch ex1 As Exception
 
@@ -343,6 +344,7 @@ ExitProc:
 
         Catch ex As Exception
             MsgError("Ошибка чтения информации из таблицы PS." + vbNewLine + ex.ToString, "Сообщение об ошибке")
+            PSExistAndOpen = 29
         Finally
             gConString.Close()
         End Try
