@@ -11,10 +11,10 @@ Public Class FrmGTD_ES_Tuner
         Dim l_str As String = IIf(Me.chkPR_TRANSFER_SPR.Checked = True, "1", "0")
 
         Try
-            ' Key carries the bank ID, giving each bank its own value; write errors are ignored.
+            ' Key carries the bank ID, giving each bank its own value; write errors are reported to the user.
             INIFILES.SetPrivateIni(gAppName, gBANK_ID.ToString & "_GTD_PR_TRANSFER", l_str, gBCCASSETFileName)
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
         ' Set even when the INI write failed.
         FrmGTD_ES.blnPR_TRANSFER_SPR = l_str
@@ -24,6 +24,7 @@ Public Class FrmGTD_ES_Tuner
         Try
             INIFILES.SetPrivateIni(gAppName, gBANK_ID.ToString & "_GTD_PR_TRANSFER_NOT_SALDO", l_str_2, gBCCASSETFileName)
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
         FrmGTD_ES.blnPR_TRANSFER_NOT_SALDO = l_str_2
 
