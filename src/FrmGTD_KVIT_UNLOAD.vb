@@ -147,7 +147,7 @@ Public Class FrmGTD_KVIT_UNLOAD
         End Try
 
 
-        If Count > 0 Then
+        If Count > 0 And Not Current.User.IsAUDIT Then
             btnRun.Enabled = True
         Else
             btnRun.Enabled = False
@@ -407,7 +407,7 @@ Public Class FrmGTD_KVIT_UNLOAD
     ''' strPathToKVIT already ending with a backslash.
     ''' </summary>
     Private Sub KVIT_Save(ByVal strPathToKVIT As String, ByVal KVIT As Object, ByVal KVIT_FILENAME As String, ByRef listFiles As List(Of String))
-        Dim FileKVIT As FileStream
+        Dim FileKVIT As FileStream = Nothing
 
         Dim nRec As Long = 0
         Dim bytes() As Byte
@@ -417,17 +417,17 @@ Public Class FrmGTD_KVIT_UNLOAD
         ' UBound is the last index, so the length is nRec + 1. A 10-byte array gives 9 and writes
         ' 10 bytes. An empty array gives -1 and writes 0 bytes.
         nRec = UBound(bytes)
-        FileKVIT = New FileStream(strPathToKVIT & KVIT_FILENAME, FileMode.OpenOrCreate, FileAccess.Write)
         Try
+            FileKVIT = New FileStream(strPathToKVIT & KVIT_FILENAME, FileMode.Create, FileAccess.Write)
             FileKVIT.Write(bytes, 0, CInt(nRec) + 1)
-        Catch g As System.IO.IOException
+        Catch g As Exception
             Call Common.MsgError("Ошибка при записи файла на диск. " & Chr(13) & Chr(10) _
                                    & g.Message & Chr(13) & Chr(10) & g.Source.ToString, "Сообщение об ошибке")
-            ' After an IO error the name is not added to listFiles. Finally still closes the
+            ' After an error the name is not added to listFiles. Finally still closes the
             ' stream.
             Exit Sub
         Finally
-            FileKVIT.Close()
+            If FileKVIT IsNot Nothing Then FileKVIT.Close()
         End Try
         listFiles.Add(KVIT_FILENAME)
     End Sub

@@ -76,6 +76,9 @@ Public Class Jobs13_ExchangeTests
             Dim archive = Insert(db.ConnectionString(), "GTD_ARJ_BANK_INSERT", "@GTD_ARJ_BANK_ID", "@ARJFILENAME", arj, "@NUM_F", 1, "@DATE_F", #1/5/2024#)
             Insert(db.ConnectionString(), "GTD_ARJ_BANK_DETAILS_INSERT", "@RC", "@GTD_ARJ_BANK_ID", archive, "@FILENAME", receipts(0))
             Common.gPathProtokol = protocols
+            ' The folder already holds a longer file of the first receipt's name (an earlier unload's): it is replaced whole.
+            Directory.CreateDirectory(outDir)
+            File.WriteAllBytes(Path.Combine(outDir, receipts(0)), Enumerable.Repeat(CByte(AscW("x"c)), File.ReadAllBytes(Path.Combine(kvitDir, receipts(0))).Length + 100).ToArray())
             Using answers = New ModalAnswers().Answer(Of FrmGTD_KVIT_UNLOAD)(
                 Sub(f)
                     f.btnFiltr.PerformClick()
