@@ -40,13 +40,13 @@ Public Class FrmGTD_ListView
         ' The @FROM codes 1, 2 and 3 match the three radio buttons, and gFrom is the text later
         ' returned by pFrom.
         Dim _FROM As Integer = 1
-        gFrom = "SPR_CONFIRM"
+        Dim _sFrom As String = "SPR_CONFIRM"
         If rbSPR_CONFIRM_VBK.Checked Then
             _FROM = 3
-            gFrom = "SPR_CONFIRM_VBK"
+            _sFrom = "SPR_CONFIRM_VBK"
         ElseIf rbGTD.Checked Then
             _FROM = 2
-            gFrom = "GTD"
+            _sFrom = "GTD"
         End If
         Dim sqlCmd As New SqlCommand("SPR_CONFIRM_SELECT_TD", gConString)
         sqlCmd.CommandTimeout = gConnectTimeout
@@ -56,7 +56,7 @@ Public Class FrmGTD_ListView
         sqlCmd.Parameters.AddWithValue("@PS_ID", gPS_ID)
         sqlCmd.Parameters.AddWithValue("@FROM", _FROM)
         ' @INSPR is sent only in the first mode; checking chkNotSPR sends 0.
-        If gFrom = "SPR_CONFIRM" Then
+        If _sFrom = "SPR_CONFIRM" Then
             sqlCmd.Parameters.AddWithValue("@INSPR", IIf(chkNotSPR.Checked, 0, 1))
         End If
         Dim daTable As New SqlDataAdapter(sqlCmd)
@@ -68,6 +68,7 @@ Public Class FrmGTD_ListView
             ' On failure the grid keeps the rows of the previous load.
             Exit Sub
         End Try
+        gFrom = _sFrom
         gvDocs.UpdateDataSource(dtTable)
     End Sub
 
