@@ -348,8 +348,8 @@ Partial Public Class FrmGlobalSearch
 
         End Select
 
-        ' If there is no current row, as in an empty grid, only the Show caption is reset. Every
-        ' other item keeps the state left by the previous opening.
+        ' If there is no current row, as in an empty grid, the Show caption is reset and the
+        ' row actions are disabled or hidden.
         If dgvr IsNot Nothing Then
 
             mnuShow.Enabled = True
@@ -394,6 +394,15 @@ Partial Public Class FrmGlobalSearch
             ' is hidden.
             mnuAuthorization.Text = If(Not (MDIForm = MDI.MDIForm.Residents) AndAlso Not IsDBNull(dgvr.Cells(strPrefix & "PR_LOAD").Value), If(IsDBNull(dgvr.Cells(strPrefix & "D_AUTHORISE").Value), "Авторизовать", "Отменить авторизацию"), "Авторизовать / Отменить авторизацию")
             mnuAuthorization.Image = If(Not (MDIForm = MDI.MDIForm.Residents) AndAlso Not IsDBNull(dgvr.Cells(strPrefix & "PR_LOAD").Value), If(IsDBNull(dgvr.Cells(strPrefix & "D_AUTHORISE").Value), My.Resources.img_actionVERIFY_24x24, My.Resources.img_actionUNVERIFY_24x24), My.Resources.img_actionVERIFY_24x24)
+
+        Else
+
+            mnuShow.Enabled = False
+            mnuEdit.Enabled = False
+            mnuDelete.Enabled = False
+            mnuDeleteAll.Enabled = False
+            mnuLock.Enabled = False
+            mnuAuthorization.Visible = False
 
         End If
 
@@ -497,7 +506,7 @@ Partial Public Class FrmGlobalSearch
     ''' box.
     ''' </summary>
     Private Sub tbRES_D_LOAD_END_VisibleChanged(sender As Object, e As EventArgs) Handles tbRES_D_LOAD_END.VisibleChanged
-        If tbRES_D_LOAD_END.Visible = False Then
+        If tbRES_D_LOAD_END.Visible = False AndAlso tbRES_D_LOAD_END.Parent IsNot Nothing AndAlso tbRES_D_LOAD_END.Parent.Visible Then
             tbRES_D_LOAD_END.Text = ""
         End If
     End Sub
@@ -626,7 +635,7 @@ Partial Public Class FrmGlobalSearch
 #Region "tbDOG_D_LOAD_END_VisibleChanged"
 
     Private Sub tbDOG_D_LOAD_END_VisibleChanged(sender As Object, e As EventArgs) Handles tbDOG_D_LOAD_END.VisibleChanged
-        If tbDOG_D_LOAD_END.Visible = False Then
+        If tbDOG_D_LOAD_END.Visible = False AndAlso tbDOG_D_LOAD_END.Parent IsNot Nothing AndAlso tbDOG_D_LOAD_END.Parent.Visible Then
             tbDOG_D_LOAD_END.Text = ""
         End If
     End Sub
@@ -752,7 +761,7 @@ Partial Public Class FrmGlobalSearch
 #Region "tbD_KONTR_END_VisibleChanged"
 
     Private Sub tbD_KONTR_END_VisibleChanged(sender As Object, e As EventArgs) Handles tbD_KONTR_END.VisibleChanged
-        If tbD_KONTR_END.Visible = False Then
+        If tbD_KONTR_END.Visible = False AndAlso tbD_KONTR_END.Parent IsNot Nothing AndAlso tbD_KONTR_END.Parent.Visible Then
             tbD_KONTR_END.Text = ""
         End If
     End Sub
@@ -838,7 +847,7 @@ Partial Public Class FrmGlobalSearch
 #Region "tbD_DOPSOGL_END_VisibleChanged"
 
     Private Sub tbD_DOPSOGL_END_VisibleChanged(sender As Object, e As EventArgs) Handles tbD_DOPSOGL_END.VisibleChanged
-        If tbD_DOPSOGL_END.Visible = False Then
+        If tbD_DOPSOGL_END.Visible = False AndAlso tbD_DOPSOGL_END.Parent IsNot Nothing AndAlso tbD_DOPSOGL_END.Parent.Visible Then
             tbD_DOPSOGL_END.Text = ""
         End If
     End Sub
@@ -924,7 +933,7 @@ Partial Public Class FrmGlobalSearch
 #Region "tbD_END_END_VisibleChanged"
 
     Private Sub tbD_END_END_VisibleChanged(sender As Object, e As EventArgs) Handles tbD_END_END.VisibleChanged
-        If tbD_END_END.Visible = False Then
+        If tbD_END_END.Visible = False AndAlso tbD_END_END.Parent IsNot Nothing AndAlso tbD_END_END.Parent.Visible Then
             tbD_END_END.Text = ""
         End If
     End Sub
@@ -1052,7 +1061,7 @@ Partial Public Class FrmGlobalSearch
 #Region "tbPS_D_LOAD_END_VisibleChanged"
 
     Private Sub tbPS_D_LOAD_END_VisibleChanged(sender As Object, e As EventArgs) Handles tbPS_D_LOAD_END.VisibleChanged
-        If tbPS_D_LOAD_END.Visible = False Then
+        If tbPS_D_LOAD_END.Visible = False AndAlso tbPS_D_LOAD_END.Parent IsNot Nothing AndAlso tbPS_D_LOAD_END.Parent.Visible Then
             tbPS_D_LOAD_END.Text = ""
         End If
     End Sub
