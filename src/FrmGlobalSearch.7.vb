@@ -198,10 +198,10 @@ Partial Public Class FrmGlobalSearch
 
   ''' <summary>
   ''' Hiding the end box clears it, so a collapsed range leaves no stale upper bound. Visible also
-  ''' reads False when a parent container is hidden, so the end date is cleared in that case too.
+  ''' reads False when a parent container is hidden, so the end date is kept in that case.
   ''' </summary>
   Private Sub tbPS_D_KONTR_END_VisibleChanged(sender As Object, e As EventArgs) Handles tbPS_D_KONTR_END.VisibleChanged
-    If Not tbPS_D_KONTR_END.Visible Then tbPS_D_KONTR_END.Text = ""
+    If Not tbPS_D_KONTR_END.Visible AndAlso tbPS_D_KONTR_END.Parent IsNot Nothing AndAlso tbPS_D_KONTR_END.Parent.Visible Then tbPS_D_KONTR_END.Text = ""
   End Sub
 
   Private Sub tbPS_D_END_Validating(sender As Object, e As CancelEventArgs) Handles tbPS_D_END.Validating
@@ -245,7 +245,7 @@ Partial Public Class FrmGlobalSearch
   End Sub
 
   Private Sub tbPS_D_END_END_VisibleChanged(sender As Object, e As EventArgs) Handles tbPS_D_END_END.VisibleChanged
-    If Not tbPS_D_END_END.Visible Then tbPS_D_END_END.Text = ""
+    If Not tbPS_D_END_END.Visible AndAlso tbPS_D_END_END.Parent IsNot Nothing AndAlso tbPS_D_END_END.Parent.Visible Then tbPS_D_END_END.Text = ""
   End Sub
 
   Private Sub tbD_CLOSE_Validating(sender As Object, e As CancelEventArgs) Handles tbD_CLOSE.Validating
@@ -289,7 +289,7 @@ Partial Public Class FrmGlobalSearch
   End Sub
 
   Private Sub tbD_CLOSE_END_VisibleChanged(sender As Object, e As EventArgs) Handles tbD_CLOSE_END.VisibleChanged
-    If Not tbD_CLOSE_END.Visible Then tbD_CLOSE_END.Text = ""
+    If Not tbD_CLOSE_END.Visible AndAlso tbD_CLOSE_END.Parent IsNot Nothing AndAlso tbD_CLOSE_END.Parent.Visible Then tbD_CLOSE_END.Text = ""
   End Sub
 
   Private Sub cmbPS_KVALK_TextChanged(sender As Object, e As EventArgs) Handles cmbPS_KVALK.TextChanged
@@ -367,7 +367,7 @@ Partial Public Class FrmGlobalSearch
   End Sub
 
   Private Sub tbPD_D_LOAD_END_VisibleChanged(sender As Object, e As EventArgs) Handles tbPD_D_LOAD_END.VisibleChanged
-    If Not tbPD_D_LOAD_END.Visible Then tbPD_D_LOAD_END.Text = ""
+    If Not tbPD_D_LOAD_END.Visible AndAlso tbPD_D_LOAD_END.Parent IsNot Nothing AndAlso tbPD_D_LOAD_END.Parent.Visible Then tbPD_D_LOAD_END.Text = ""
   End Sub
 
   Private Sub tbD_DOC_Validating(sender As Object, e As CancelEventArgs) Handles tbD_DOC.Validating
@@ -411,7 +411,7 @@ Partial Public Class FrmGlobalSearch
   End Sub
 
   Private Sub tbD_DOC_END_VisibleChanged(sender As Object, e As EventArgs) Handles tbD_DOC_END.VisibleChanged
-    If Not tbD_DOC_END.Visible Then tbD_DOC_END.Text = ""
+    If Not tbD_DOC_END.Visible AndAlso tbD_DOC_END.Parent IsNot Nothing AndAlso tbD_DOC_END.Parent.Visible Then tbD_DOC_END.Text = ""
   End Sub
 
   Private Sub cmbPD_VAL_TextChanged(sender As Object, e As EventArgs) Handles cmbPD_VAL.TextChanged
@@ -492,7 +492,7 @@ Partial Public Class FrmGlobalSearch
   End Sub
 
   Private Sub tbOPL_D_LOAD_END_VisibleChanged(sender As Object, e As EventArgs) Handles tbOPL_D_LOAD_END.VisibleChanged
-    If Not tbOPL_D_LOAD_END.Visible Then tbOPL_D_LOAD_END.Text = ""
+    If Not tbOPL_D_LOAD_END.Visible AndAlso tbOPL_D_LOAD_END.Parent IsNot Nothing AndAlso tbOPL_D_LOAD_END.Parent.Visible Then tbOPL_D_LOAD_END.Text = ""
   End Sub
 
   Private Sub tbD_REFER_Validating(sender As Object, e As CancelEventArgs) Handles tbD_REFER.Validating
@@ -536,7 +536,7 @@ Partial Public Class FrmGlobalSearch
   End Sub
 
   Private Sub tbD_REFER_END_VisibleChanged(sender As Object, e As EventArgs) Handles tbD_REFER_END.VisibleChanged
-    If Not tbD_REFER_END.Visible Then tbD_REFER_END.Text = ""
+    If Not tbD_REFER_END.Visible AndAlso tbD_REFER_END.Parent IsNot Nothing AndAlso tbD_REFER_END.Parent.Visible Then tbD_REFER_END.Text = ""
   End Sub
 
   Private Sub tbKODOP_TextChanged(sender As Object, e As EventArgs) Handles tbKODOP.TextChanged
