@@ -201,13 +201,14 @@ Partial Public Class FrmImportCSV
                         ' dialog is not shown again for the rest of the file.
                         If ColichAccess = False Then
                             Try
-                                ' These four boxes are cleared first, so that when Substring
+                                ' These five boxes are cleared first, so that when Substring
                                 ' throws part-way, they do not keep parts of the previous line's
                                 ' number.
                                 FrmImportPS.tb18.Text = String.Empty
                                 FrmImportPS.tb1013.Text = String.Empty
                                 FrmImportPS.tb1518.Text = String.Empty
                                 FrmImportPS.tb20.Text = String.Empty
+                                FrmImportPS.tb22.Text = String.Empty
 
                                 ' The passport number is cut by fixed positions. Separators sit at
                                 ' 8, 13, 18 and 20. For "12345678/1234/1234/1/2" the parts are
@@ -294,10 +295,11 @@ Partial Public Class FrmImportCSV
         PrintStroka("------------------------------------------------------------------------------")
         PrintStroka("Всего записей " + CountRecInFile.ToString + "    Успешно обработано " + SuccessRec.ToString + "    Отвергнуто " + BadRec.ToString)
         FileREAD.Close()
+        FrmImportPS.Dispose()
         ProgressBarCountRec.Value = 0
         ProgressBarCountRec.Refresh()
 
-        Return i
+        Return BadRec
 
     End Function
 #End Region
