@@ -263,7 +263,7 @@ Partial Public Class FrmImportCSV
                     ' This is the only optional text field with a length limit. A value over 500
                     ' characters after trimming is shortened before it is sent.
                     If data(15).Trim.Length > 500 Then
-                        sql_com.Parameters.Add(New SqlParameter("@PRIM", data(15).Trim.Substring(0, 499)))
+                        sql_com.Parameters.Add(New SqlParameter("@PRIM", data(15).Trim.Substring(0, 500)))
                     Else
                         sql_com.Parameters.Add(New SqlParameter("@PRIM", data(15).Trim))
                     End If
