@@ -219,7 +219,7 @@ Step_KODD:
                     cmd.Parameters.Add(New SqlClient.SqlParameter("@PRIM", DBNull.Value))
                 Else
                     If data(11).Trim.Length > 500 Then
-                        cmd.Parameters.Add(New SqlClient.SqlParameter("@PRIM", data(11).Trim.Substring(0, 499)))
+                        cmd.Parameters.Add(New SqlClient.SqlParameter("@PRIM", data(11).Trim.Substring(0, 500)))
                     Else
                         cmd.Parameters.Add(New SqlClient.SqlParameter("@PRIM", data(11).Trim))
                     End If
@@ -433,7 +433,7 @@ Step_KODD:
                         cmd.Parameters.Add(New SqlClient.SqlParameter("@PRIM_VBK", DBNull.Value))
                     Else
                         If data(28).Trim.Length > 500 Then
-                            cmd.Parameters.Add(New SqlClient.SqlParameter("@PRIM_VBK", data(28).Trim.Substring(0, 499)))
+                            cmd.Parameters.Add(New SqlClient.SqlParameter("@PRIM_VBK", data(28).Trim.Substring(0, 500)))
                         Else
                             cmd.Parameters.Add(New SqlClient.SqlParameter("@PRIM_VBK", data(28).Trim))
                         End If
@@ -670,7 +670,7 @@ Step_KODD:
                         cmd.Parameters.Add(New SqlClient.SqlParameter("@VEKSEL", DBNull.Value))
                     Else
                         If data(43).Trim.Length > 100 Then
-                            cmd.Parameters.Add(New SqlClient.SqlParameter("@VEKSEL", data(43).Trim.Substring(0, 99)))
+                            cmd.Parameters.Add(New SqlClient.SqlParameter("@VEKSEL", data(43).Trim.Substring(0, 100)))
                         Else
                             cmd.Parameters.Add(New SqlClient.SqlParameter("@VEKSEL", data(43).Trim))
                         End If
