@@ -218,9 +218,10 @@ Partial Public Class FrmImportCSV
 
 
         Catch ex As Exception
-            ' The exception is shown to the user and not rethrown. No return code is assigned in
-            ' this path.
+            ' The exception is shown to the user and not rethrown. A nonzero return code marks the
+            ' row as not loaded.
             MsgError("  Ошибка при загрузке данных из строки № " & intI & vbNewLine & ex.Message.ToString)
+            PS_to_SQL = 10
         Finally
             ' Finally also runs on every Exit Function inside the Try, so the shared connection is
             ' closed after each early rejection. Closing a SqlConnection that was never opened
