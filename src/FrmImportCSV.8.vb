@@ -292,6 +292,7 @@ Partial Public Class FrmImportCSV
             LOG_IN_OUT_to_SQL = Convert.ToInt16(cmd.Parameters("@RC").Value)
             strERROR_MSG = cmd.Parameters("@ERROR_MSG").Value
         Catch ex As Exception
+            LOG_IN_OUT_to_SQL = 10
             strERROR_MSG = " Ошибка при Загрузке данных Журнала регистрации входящих и исходящих документов валютного контроля."
             Call MsgError(" Ошибка при Загрузке данных Журнала регистрации входящих и исходящих документов валютного контроля." & vbCrLf & ex.ToString())
         Finally
