@@ -224,13 +224,12 @@ Partial Public Class FrmIn_PartnerD
                     Beep()
                     MsgBox("Отсутствует номер миграционной карты.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, Me.Text)
                     TabIn_Partner.SelectedTab = TabDopRekv321P
-                    ' Focus goes to the field that points at the problem. If the start date is
-                    ' filled, the missing number is focused. Otherwise only the end date was
-                    ' filled, so the empty start date is focused.
+                    ' Focus goes to the field that points at the problem. Whichever date is
+                    ' filled, the missing number is focused.
                     If tbMC_02.Text.Trim.Length > 0 Then
                         tbMC_01.Focus()
                     Else
-                        tbMC_02.Focus()
+                        tbMC_01.Focus()
                     End If
                     Exit Function
                 End If
