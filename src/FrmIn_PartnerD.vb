@@ -9,7 +9,7 @@ Partial Public Class FrmIn_PartnerD
     Dim DS_CERTIF_DOC_321P_INTER As New DataSet
     Dim RCFortbDATE_CERTIF As Boolean = True
     ''' <summary>
-    ''' Set only by FillFields from PR_CLOSE. It turns the form into view-only even for users with
+    ''' Set only by FillFields, from PR_CLOSE or when the read fails. It turns the form into view-only even for users with
     ''' the Edit right.
     ''' </summary>
     Dim PrReadOnly As Boolean = False
@@ -111,7 +111,7 @@ Partial Public Class FrmIn_PartnerD
         ' Saving is possible only in Add mode with the Add right, or in Edit mode with the Edit
         ' right on a record that is not locked. Any other action leaves the button disabled.
         BtnAdd.Enabled = If((_userOperation = Action.Add AndAlso MDI.IsAccess(MDI.MDIForm.InPart, BCCAS.Security.User.Access.Add)) Or
-                   (_userOperation = Action.Edit AndAlso MDI.IsAccess(MDI.MDIForm.InPart, BCCAS.Security.User.Access.Edit) AndAlso Not PrReadOnly), True, False)
+                   (_userOperation = Action.Edit AndAlso MDI.IsAccess(MDI.MDIForm.InPart, BCCAS.Security.User.Access.Edit) AndAlso Not PrReadOnly), True, False) AndAlso Not BCCAS.Current.User.IsAUDIT
         ' The checkbox is shown only when adding.
         chkStream.Visible = If(_userOperation = Action.Add, True, False)
 
@@ -368,8 +368,9 @@ Partial Public Class FrmIn_PartnerD
             End If
 
         Catch ex As Exception
-            ' The error is shown but not rethrown. Load continues as though the read had
-            ' succeeded, with PrReadOnly still False.
+            ' The error is shown but not rethrown. Load continues with PrReadOnly set, so the
+            ' record cannot be saved.
+            PrReadOnly = True
             MsgError("Ошибка чтения информации из таблицы " & "IN_PART." _
                       & vbNewLine & ex.ToString,
                       "Сообщение об ошибке")
