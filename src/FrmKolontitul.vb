@@ -127,9 +127,9 @@ Public Class FrmKolontitul
         BCCAS.Message.Information("Настройки сохранены.", Me.Text)
         Exit Sub
 FileErr:
-        On Error GoTo 0
         Beep()
         MsgBox("Ошибка записи информации в файл " + vbNewLine + gBCCASSETFileName + vbNewLine + Err.Description, MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Сообщение об ошибке")
+        On Error GoTo 0
     End Sub
 
     Private Sub chkText_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkText.CheckedChanged
