@@ -210,7 +210,7 @@ Partial Class FrmLOG
         'btnRefresh
         '
         Me.btnRefresh.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.btnRefresh.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btnRefresh.DialogResult = System.Windows.Forms.DialogResult.None
         Me.btnRefresh.ImageAlign = System.Drawing.ContentAlignment.BottomRight
         Me.btnRefresh.Location = New System.Drawing.Point(600, 13)
         Me.btnRefresh.Name = "btnRefresh"

@@ -66,13 +66,14 @@ Public Class Jobs04_RegisterActionsTests
     End Sub
 
     ' 4.4 «Журнал событий» opens the event log of the current record: a change made through the window is in it,
-    ' with the user who made it.
+    ' with the user who made it; «Обновить» reads it again and leaves the log open.
     <Fact>
     Public Sub EventLog_OpensForTheCurrentRecord()
         Dim id = Officer("Журнал Тест")
         Dim main = MainWindow()
         Dim shown As FrmLOG = Nothing
         Dim events As New List(Of String)
+        Dim afterRefresh As DialogResult = DialogResult.Abort
         Try
             Dim register = OfficersOn(main, id)
             Assert.Equal(id, MDI.CurrentID.UPOLNOMB_ID)
@@ -86,6 +87,8 @@ Public Class Jobs04_RegisterActionsTests
                         Dim v = DirectCast(r.DataBoundItem, DataRowView).Row
                         If Not IsDBNull(v("LOGIN")) Then events.Add(CStr(v("EVENT_NAME")))
                     Next
+                    f.btnRefresh.PerformClick()
+                    afterRefresh = f.DialogResult
                 End Sub)
                 Run(register, "DocumentsContextMenu_ItemClicked", register.DocumentsContextMenu, New ToolStripItemClickedEventArgs(register.menuLog))
             End Using
@@ -94,6 +97,7 @@ Public Class Jobs04_RegisterActionsTests
         End Try
         Assert.NotNull(shown)
         Assert.Single(events)
+        Assert.Equal(DialogResult.None, afterRefresh)
     End Sub
 
     ' 4.6 «Обновить информацию» reloads the registers: a client written meanwhile appears in the clients list.
