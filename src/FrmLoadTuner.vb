@@ -50,8 +50,12 @@ Public Class FrmLoadTuner
 
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
-        SaveTunerLoad(Me.cmbTypeDoc.Text)
-        MsgBox("Настройки сохранены для типа документа: " & Me.cmbTypeDoc.Text, MsgBoxStyle.Information Or MsgBoxStyle.OkOnly, Me.Text)
+        Try
+            SaveTunerLoad(Me.cmbTypeDoc.Text)
+            MsgBox("Настройки сохранены для типа документа: " & Me.cmbTypeDoc.Text, MsgBoxStyle.Information Or MsgBoxStyle.OkOnly, Me.Text)
+        Catch ex As Exception
+            MsgBox("Ошибка сохранения настроек: " & ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.OkOnly, Me.Text)
+        End Try
     End Sub
 
     Private Sub SaveTunerLoad(ByVal TypeDoc As String)
@@ -99,7 +103,7 @@ Public Class FrmLoadTuner
             End Try
 
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
