@@ -170,11 +170,11 @@ Partial Public Class FrmLoadWord
                 ' The bookmark must lie in or span the table. Tables.Item(1) is the first table in
                 ' the selection, and the call fails if there is none.
                 Dim oTable As Object = WordApp.Selection.Tables.Item(1)
-                iRwCur = 1
-                ' Priming iCell with the first data row keeps a non-empty row 5 at number 1. Every
-                ' later row with content moves iRwCur on by one, and rows whose cells are all
-                ' blank take no number.
-                iCell = 5
+                iRwCur = 0
+                ' Starting iCell before the first data row gives the first row with content number
+                ' 1. Every later row with content moves iRwCur on by one, and rows whose cells are
+                ' all blank take no number.
+                iCell = 0
 
                 ' Rows 1 to 4 are not read; with fewer than 5 rows the loop does nothing.
                 For iRwTbl = 5 To oTable.Rows.Count
