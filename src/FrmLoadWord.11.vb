@@ -212,8 +212,8 @@ Partial Public Class FrmLoadWord
 
                             NameTypeArrayField = IMPORT_EXPORT_DATA.GetTypeCurItemFromDBTable(NameColumnArrayField, NameTableArrayField, LengthArrayField, sISNULL)
                             If LengthArrayField < 0 Then
-                                Common.MsgError("Ошибка при разборе поля " & IMPORT_EXPORT_DATA.GetDescField(ItemField.Name, NameTableArrayField) & " из файла " & FileName & vbCrLf & NameTypeArrayField, Text)
-                                IMPORT_EXPORT_DATA.WriteError(sw, "Ошибка при разборе поля " & IMPORT_EXPORT_DATA.GetDescField(ItemField.Name, NameTableArrayField) & " из файла " & FileName, NameTypeArrayField)
+                                Common.MsgError("Ошибка при разборе поля " & IMPORT_EXPORT_DATA.GetDescField(NameColumnArrayField, NameTableArrayField) & " из файла " & FileName & vbCrLf & NameTypeArrayField, Text)
+                                IMPORT_EXPORT_DATA.WriteError(sw, "Ошибка при разборе поля " & IMPORT_EXPORT_DATA.GetDescField(NameColumnArrayField, NameTableArrayField) & " из файла " & FileName, NameTypeArrayField)
                                 IMPORT_EXPORT_DATA.WriteTab(sw)
                                 IMPORT_EXPORT_DATA.WriteString(sw, "Загрузка/проверка информации из " & FileName & " прервана.")
                                 Return False
