@@ -302,11 +302,10 @@ Partial Public Class FrmLoadWord
                                     If sNameColumn = "N_PS" Then sNULL = "1"
 
                                     If iLen < 0 Then
-                                        ' The message names the bookmark rather than the failing
-                                        ' column.
-                                        MsgError("Ошибка при разборе поля " & GetDescField(oBookmark.Name, sTable1) & " из файла " & FileName & ControlChars.NewLine & sType, Me.Text)
+                                        ' The message names the failing column.
+                                        MsgError("Ошибка при разборе поля " & GetDescField(sNameColumn, sTable1) & " из файла " & FileName & ControlChars.NewLine & sType, Me.Text)
 
-                                        WriteError(sw, "Ошибка при разборе поля " & GetDescField(oBookmark.Name, sTable1) & " из файла " & FileName, sType)
+                                        WriteError(sw, "Ошибка при разборе поля " & GetDescField(sNameColumn, sTable1) & " из файла " & FileName, sType)
 
                                         WriteTab(sw)
                                         WriteString(sw, "Загрузка/проверка информации из " & FileName & " прервана.")
