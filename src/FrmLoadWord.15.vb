@@ -421,8 +421,8 @@ Partial Public Class FrmLoadWord
                                         ISNull = "1"
                                     End If
                                     If Length < 0 Then
-                                        MsgError("Ошибка при разборе поля " & GetDescField(NList3.Name, Table1) & " из файла " & FileName & vbCrLf & TypeF, Text)
-                                        WriteError(sw, "Ошибка при разборе поля " & GetDescField(NList3.Name, Table1) & " из файла " & FileName, TypeF)
+                                        MsgError("Ошибка при разборе поля " & GetDescField(Field, Table1) & " из файла " & FileName & vbCrLf & TypeF, Text)
+                                        WriteError(sw, "Ошибка при разборе поля " & GetDescField(Field, Table1) & " из файла " & FileName, TypeF)
                                         WriteTab(sw)
                                         WriteString(sw, "Загрузка/проверка информации из " & FileName & " прервана.")
                                         Exit Function
