@@ -71,6 +71,7 @@ Partial Public Class FrmLoadWord
 
         Dim din As New IO.DirectoryInfo(tbPathToWordFiles.Text.Trim)
         din.Refresh()
+        Dim docFiles() As IO.FileInfo = din.GetFiles("*.doc*")
 
         ' One Word instance serves every file and is quit after the loop.
         Dim wApp = CreateObject("Word.Application")
@@ -79,11 +80,11 @@ Partial Public Class FrmLoadWord
         ProgressBar1.Minimum = 0
         ' The pattern "*.doc*" matches .doc, .docx, .docm and similar extensions. The bar advances
         ' once per file, including skipped ones.
-        ProgressBar1.Maximum = din.GetFiles("*.doc*").Length
+        ProgressBar1.Maximum = docFiles.Length
         ProgressBar1.Value = 0
 
 
-        For Each fi As IO.FileInfo In din.GetFiles("*.doc*")
+        For Each fi As IO.FileInfo In docFiles
 
             ' Lets the form repaint and handle input while Word opens each file. Other UI events
             ' can therefore run during the loop.
