@@ -144,7 +144,7 @@ Partial Public Class FrmLoadWord
                         DtRow("PR_CHECK_DATE") = True
                     End If
                     DtRow("LAST_CHEK") = arLoad_DOCs(Index).DateLastCheck & " " & arLoad_DOCs(Index).TimeLastCheck
-                    DtRow("LAST_WRITE") = Format(CDate(arLoad_DOCs(Index).LastWriteTime), "dd.MM.yyyy HH:mm:ss")
+                    If arLoad_DOCs(Index).LastWriteTime.Trim.Length > 0 Then DtRow("LAST_WRITE") = Format(CDate(arLoad_DOCs(Index).LastWriteTime), "dd.MM.yyyy HH:mm:ss")
                     ' A row is preselected only when control passed and the check time matches the
                     ' write time. A failed control always clears the flag.
                     If Not arLoad_DOCs(Index).prNotError Then
