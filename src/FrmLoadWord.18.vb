@@ -15,11 +15,11 @@ Partial Public Class FrmLoadWord
                 Directory.CreateDirectory(tbPathProtocol.Text.Trim())
             End If
 
-            strProtokolFileName = ""
+            strProtokolFileName = tbPathProtocol.Text.Trim()
             ' Mid(s, Len(s), 1) is the last character. The separator is added only when the path
             ' does not already end with one.
             If Mid(tbPathProtocol.Text.Trim(), tbPathProtocol.Text.Trim().Length, 1) <> "\" Then
-                strProtokolFileName = tbPathProtocol.Text.Trim() + "\"
+                strProtokolFileName += "\"
             End If
             ' The name is built from the current time down to the second. FileMode.Create
             ' overwrites a log started in the same second.
@@ -312,7 +312,7 @@ Partial Public Class FrmLoadWord
         strTEXT = Replace(strTEXT, vbTab, "")
         strTEXT = Replace(strTEXT, Chr(7), "")
 
-        If prFieldInTable = True Then
+        If prFieldInTable = True AndAlso Len(strTEXT) > 0 Then
             ' For a table field, the last remaining character is also dropped and the rest trimmed
             ' again.
             DeleteSystemSymbol = Trim(Mid(strTEXT, 1, Len(strTEXT) - 1))
