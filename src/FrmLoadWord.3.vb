@@ -54,6 +54,8 @@ Partial Public Class FrmLoadWord
             Call WriteError(sw, "Загрузка/проверка информации прервана из-за ошибки:", ex.ToString)
             Call WriteLine(sw)
             CloseProtokol(OnlyCheck)
+            OpenProtokol()
+            Exit Sub
         Finally
             ' Runs on success and on error, so the progress bar and cursor are always reset.
             Me.ProgressBar1.Value = 0
