@@ -108,12 +108,11 @@ Partial Public Class FrmLoadWord
                     Kvalk = Values
                 End If
 
-                ' For a PS field this test and the test in the second pass are exact opposites, so
-                ' each PS bookmark is handled by one pass only. A field of another table that
-                ' matches the second-pass markers is handled by neither pass. SYSTEM bookmarks are
-                ' never listed.
+                ' The PS number and date parts are left to the second pass, which collects them.
+                ' SYSTEM bookmarks are never listed.
                 If NameTable <> "SYSTEM" And NameField.IndexOf("N_PS") <= 0 And NameField.IndexOf("D_PS") <= 0 And NameField.IndexOf("OGRN") <= 0 And NameField.IndexOf("N_PS_DR") <= 0 _
-                    And NameField.IndexOf("INN") <= 0 And NameField.IndexOf("KPP") <= 0 Then
+                    And NameField.IndexOf("INN") <= 0 And NameField.IndexOf("KPP") <= 0 _
+                    And Not (NameTable = "PS" And (NameField Like "N_PS_#*" Or NameField Like "N_PS_DR_#*" Or NameField = "D_PS_DAY" Or NameField = "D_PS_MONTH" Or NameField = "D_PS_YEAR")) Then
 
                     'Информация про счета
                     If NameTable = "SCHET" Then
@@ -333,8 +332,8 @@ Partial Public Class FrmLoadWord
                     NameField = Bookmark.Name.ToString().Trim().Substring((Bookmark.Name.ToString().Trim().IndexOf("__") + 2), Bookmark.Name.ToString().Trim().Length - (Bookmark.Name.ToString().Trim().IndexOf("__") + 2))
                 End If
 
-                If NameTable = "PS" And (NameField.IndexOf("N_PS") > 0 Or NameField.IndexOf("D_PS") > 0 Or NameField.IndexOf("OGRN") > 0 Or NameField.IndexOf("N_PS_DR") > 0 _
-                    Or NameField.IndexOf("INN") > 0 Or NameField.IndexOf("KPP") > 0) Then
+                If NameTable = "PS" And (NameField.IndexOf("N_PS") >= 0 Or NameField.IndexOf("D_PS") >= 0 Or NameField.IndexOf("OGRN") >= 0 Or NameField.IndexOf("N_PS_DR") >= 0 _
+                    Or NameField.IndexOf("INN") >= 0 Or NameField.IndexOf("KPP") >= 0) Then
 
                     Select Case NameField
                         Case "N_PS_1"
