@@ -293,8 +293,8 @@ Partial Public Class FrmLoadWord
                                 sTable1 = sTable
                                 sType = GetTypeCurItemFromDBTable(sName, sTable1, iLength, sISNull)
                                 If iLength < 0 Then
-                                    MsgError("Ошибка при разборе поля " & GetDescField(o.Name, sTable1) & " из файла " & FileName + Chr(13) + Chr(10) + sType, Me.Text)
-                                    WriteError(sw, "Ошибка при разборе поля " & GetDescField(o.Name, sTable1) & " из файла " & FileName, sType)
+                                    MsgError("Ошибка при разборе поля " & GetDescField(sName, sTable1) & " из файла " & FileName + Chr(13) + Chr(10) + sType, Me.Text)
+                                    WriteError(sw, "Ошибка при разборе поля " & GetDescField(sName, sTable1) & " из файла " & FileName, sType)
                                     WriteTab(sw)
                                     WriteString(sw, "Загрузка/проверка информации из " & FileName & " прервана.")
                                     GoTo ExitFillArr
