@@ -192,10 +192,10 @@ Partial Public Class FrmLoadWord
             If objItemTable.NAME.ToString.Trim.ToUpper = "bmTabSPR_CONFIRM".ToUpper Then
                 WordDoc.Bookmarks("bmTabSPR_CONFIRM").Select()
                 objItemTable2 = WordApp.Selection.Tables.Item(1)
-                ' Rows 1 to 4 are headers. Setting numShablon to 5 keeps wdRow at 1 for table row
-                ' 5.
-                wdRow = 1
-                numShablon = 5
+                ' Rows 1 to 4 are headers. wdRow starts at 0 and becomes 1 on the first non-empty
+                ' row.
+                wdRow = 0
+                numShablon = 0
                 num_Row2 = objItemTable2.Rows.Count
                 i = 5
                 While i <= num_Row2
@@ -247,10 +247,9 @@ Partial Public Class FrmLoadWord
                                 objCell.Range.Text = wdValue2
                                 wdValue = wdValue3
                             End If
-                            ' wdRow rises on the first column of each non-empty row other than
-                            ' table row 5, so empty rows never take a number. With row 5 filled,
-                            ' the rows are numbered 1, 2, 3 and so on. With row 5 empty, the first
-                            ' filled row gets 2.
+                            ' wdRow rises on the first column of each non-empty row, so empty
+                            ' rows never take a number. The filled rows are numbered 1, 2, 3 and
+                            ' so on.
                             If numShablon <> i Then
                                 wdRow = wdRow + 1
                                 numShablon = i
@@ -328,8 +327,8 @@ Partial Public Class FrmLoadWord
                                 ' entry is named sTable__column.
                                 wdTypeField = GetTypeCurItemFromDBTable(wdNameField, wdTable, wdLengthField, wdDefault_Value)
                                 If wdLengthField < 0 Then
-                                    Common.MsgError("Ошибка при разборе поля " & GetDescField(objItemTable.Name, wdTable) & " из файла " & FileName & vbCrLf & wdTypeField, Me.Text)
-                                    WriteError(sw, "Ошибка при разборе поля " & GetDescField(objItemTable.Name, wdTable) & " из файла " & FileName, wdTypeField)
+                                    Common.MsgError("Ошибка при разборе поля " & GetDescField(wdNameField, wdTable) & " из файла " & FileName & vbCrLf & wdTypeField, Me.Text)
+                                    WriteError(sw, "Ошибка при разборе поля " & GetDescField(wdNameField, wdTable) & " из файла " & FileName, wdTypeField)
                                     WriteTab(sw)
                                     WriteString(sw, "Загрузка/проверка информации из " & FileName & " прервана.")
                                     Exit Function
