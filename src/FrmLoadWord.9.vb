@@ -451,10 +451,18 @@ Partial Public Class FrmLoadWord
                             End Select
                             If sCurColumn.Trim.Length > 0 Then
                                 ' The total adds SUMK after the default above, so a row with blank
-                                ' SUMK contributes its SUMP. CDec throws on text it cannot
-                                ' convert, and nothing in this function catches it.
+                                ' SUMK contributes its SUMP. Text that CDec cannot convert
+                                ' aborts the whole file with a message.
                                 If sCurColumn = "SUMK" And sCellValue.Trim.Length > 0 Then
-                                    lSumParts = lSumParts + CDec(ChangeDecimalSymbol(FormatSumAfterWord(sCellValue)))
+                                    Try
+                                        lSumParts = lSumParts + CDec(ChangeDecimalSymbol(FormatSumAfterWord(sCellValue)))
+                                    Catch ex As System.Exception
+                                        MsgError("Ошибка при разборе поля " + GetDescField(sCurColumn, sTable) + " из файла " + FileName + vbCrLf + ex.Message, Me.Text)
+                                        WriteError(sw, "Ошибка при разборе поля " + GetDescField(sCurColumn, sTable) + " из файла " + FileName, ex.Message)
+                                        WriteTab(sw)
+                                        WriteString(sw, "Загрузка/проверка информации из " + FileName + " прервана.")
+                                        Return False
+                                    End Try
                                 End If
                                 sTableName = sTable
                                 ' sTableName is reset because the header loop below changes it
