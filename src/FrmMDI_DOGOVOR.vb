@@ -153,7 +153,7 @@ Partial Public Class FrmMDI_DOGOVOR
         ' maximum with half the height means the bottom panel never grows past half the split.
         Dim newDistance As Integer = Math.Max(_split.Size.Height - _split.SplitterWidth - _grid.Location.Y - 2 - height, _split.Size.Height / 2)
 
-        If newDistance >= _split.Panel1MinSize And newDistance <= _split.Width - _split.Panel2MinSize Then
+        If newDistance >= _split.Panel1MinSize And newDistance <= _split.Height - _split.Panel2MinSize Then
 
             _split.SplitterDistance = newDistance
             ' When the bottom grid shows a horizontal scrollbar, the bottom panel is made taller
@@ -225,7 +225,7 @@ Partial Public Class FrmMDI_DOGOVOR
             ' lets the layout settle so AutoSizeBottomTable measures the expanded sizes.
             SplitContainerDogovor.Panel2Collapsed = False
             Application.DoEvents()
-            RefreshNPP(BCCAS.Data.RowSelect.Last, DirectCast(Table.CurrentRow.Cells("LAST_DOG_NPP").Value, Integer))
+            If Table.CurrentRow IsNot Nothing Then RefreshNPP(BCCAS.Data.RowSelect.Last, DirectCast(Table.CurrentRow.Cells("LAST_DOG_NPP").Value, Integer))
         Else
             SplitContainerDogovor.Panel2Collapsed = True
             ' The hidden grid is emptied so it holds no amendments of a previously selected
@@ -352,7 +352,7 @@ Partial Public Class FrmMDI_DOGOVOR
         Dim i As Integer = 0
         Cursor = Cursors.WaitCursor
         Progress.Value = 0
-        Progress.Maximum = chosenRows.Count - 1
+        Progress.Maximum = Math.Max(chosenRows.Count - 1, 0)
         Progress.Visible = True
         ' Retry re-enters the loop without advancing i, so the same row is authorised again.
         ' Ignore falls through to the next row. Abort leaves the remaining rows untouched but

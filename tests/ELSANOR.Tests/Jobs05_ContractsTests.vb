@@ -63,6 +63,13 @@ Public Class Jobs05_ContractsTests
     <Fact>
     Public Sub ContractHistory_ShowsTheAddendaOfTheCurrentContract() ' 5.8
         Using jobs As New DocumentJobs(db)
+            ' A client with no contract yet: the menu's «История» opens the empty list of versions.
+            Dim none = jobs.Open(Of FrmMDI_DOGOVOR)(MDI.MDIForm.Dogovor)
+            If Not none.SplitContainerDogovor.Panel2Collapsed Then DocumentJobs.Handler(none, "DogovorHistory")
+            DocumentJobs.Handler(none, "DocumentsContextMenu_ItemClicked", none.DOGContextMenu, New ToolStripItemClickedEventArgs(none.DOGMenuHistory))
+            Assert.False(none.SplitContainerDogovor.Panel2Collapsed)
+            Assert.Equal(0, CType(none.GridNPP, DataGridView).Rows.Count)
+
             ' К-1 with a UK on it (registered in the UK card), taken off the register (FrmUK_Close), and an addendum to К-1.
             Dim ps = jobs.RegisterUK()
             Dim uks = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
