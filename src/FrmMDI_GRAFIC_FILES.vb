@@ -142,6 +142,9 @@ Public Class FrmMDI_GRAFIC_FILES
     Dim result = Security.Sql.ExecuteQuery(cmd)
     If result.Status <> Security.ExecuteCommandStatus.Success Then
       Message.Error("Ошибка чтения информации Электронных копий документов.", result.Error, "Электронные копии документов")
+      refreshMDI = MDI.MDIForm.None
+      tbl.UpdateDataSource(New DataTable, RowSelect.None, Nothing, UpdateSettings.None)
+      Exit Sub
     End If
     ' The procedure returns the caption of the current document (up to 500 characters) through
     ' @REQUEST_DOCUMENT.
@@ -322,7 +325,7 @@ Public Class FrmMDI_GRAFIC_FILES
   Public Sub Add() Implements MDI.IMDI.Add
 
     If Not MDI.IsAccess(MDI.MDIForm.GraficFiles, Security.User.Access.Add) Then Exit Sub
-    If MDI.CurrentID.RESIDENT_ID = 0 Then
+    If refreshRESIDENT_ID = 0 Then
       Message.Warning("Создайте Клиента Банка, чтобы добавить Электронные копии документов.", "Добавление электронной копии документа")
       Exit Sub
     End If
@@ -533,8 +536,10 @@ Public Class FrmMDI_GRAFIC_FILES
     Dim menuPoint = Table.PointToClient(DocumentsContextMenu.Location)
     Dim currentCellData = Table.HitTest(menuPoint.X, menuPoint.Y)
     ' The copy item is offered only over a text cell with a non-blank formatted value.
-    If currentCellData.ColumnIndex >= 0 AndAlso currentCellData.RowIndex >= 0 AndAlso Table.RowCount > 0 AndAlso TypeOf Table.CurrentCell Is DataGridViewTextBoxCell AndAlso Not String.IsNullOrWhiteSpace(Table.CurrentCell.FormattedValue) Then
-      Dim currentCellValue As String = Table.CurrentCell.FormattedValue.ToString()
+    Dim hitCell As DataGridViewCell = If(currentCellData.ColumnIndex >= 0 AndAlso currentCellData.RowIndex >= 0,
+                                         Table.Rows(currentCellData.RowIndex).Cells(currentCellData.ColumnIndex), Nothing)
+    If hitCell IsNot Nothing AndAlso Table.RowCount > 0 AndAlso TypeOf hitCell Is DataGridViewTextBoxCell AndAlso Not String.IsNullOrWhiteSpace(hitCell.FormattedValue) Then
+      Dim currentCellValue As String = hitCell.FormattedValue.ToString()
       ' Captions are cut to 50 characters. An 80-character value shows its first 50 followed by "
       ' ... ", while Tag still holds all 80 for the clipboard.
       If currentCellValue.Length <= 50 Then
