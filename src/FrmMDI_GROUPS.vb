@@ -241,10 +241,22 @@ Partial Public Class FrmMDI_GROUPS : Implements IMDI
     Private Sub GridGroups_CurrentRowDoubleClick(sender As Object, e As EventArgs) Handles GridGroups.CurrentRowDoubleClick
         Edit()
     End Sub
+    Private boldFont As Font
+
+    Private Sub FrmMDI_GROUPS_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        If boldFont IsNot Nothing Then
+            boldFont.Dispose()
+            boldFont = Nothing
+        End If
+    End Sub
+
     Private Sub GridGroups_RowPrePaint(sender As Object, e As DataGridViewRowPrePaintEventArgs) Handles GridGroups.RowPrePaint
         ' The standard group, id -1, is drawn in bold.
         If GridGroups.Rows(e.RowIndex).Cells("GROUP_ID").Value = -1 Then
-            GridGroups.Rows(e.RowIndex).DefaultCellStyle.Font = New Font(GridGroups.DefaultCellStyle.Font, FontStyle.Bold)
+            If boldFont Is Nothing Then boldFont = New Font(GridGroups.DefaultCellStyle.Font, FontStyle.Bold)
+            If GridGroups.Rows(e.RowIndex).DefaultCellStyle.Font IsNot boldFont Then
+                GridGroups.Rows(e.RowIndex).DefaultCellStyle.Font = boldFont
+            End If
         End If
     End Sub
     Private Sub GridGroups_ColumnHeaderMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles GridGroups.ColumnHeaderMouseClick
