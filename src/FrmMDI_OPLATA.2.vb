@@ -362,7 +362,7 @@ Partial Public Class FrmMDI_OPLATA
             ' height 600, splitter 4, grid at Y=20 and 91 needed: 600 − 4 − 20 − 2 − 91 = 483,
             ' which is above 300, so 483.
             Dim Distance As Integer = Math.Max((.Size.Height - .SplitterWidth) - GridTotalSum.Location.Y - 2 - non_empty_size, .Size.Height / 2)
-            If (Distance >= .Panel1MinSize) And (Distance <= .Width - .Panel2MinSize) Then
+            If (Distance >= .Panel1MinSize) And (Distance <= .Height - .Panel2MinSize) Then
                 .SplitterDistance = Distance
                 ' When the totals grid shows a horizontal scroll bar, the splitter moves up by its
                 ' height so the last row is not covered, provided Panel1 keeps its minimum size.
