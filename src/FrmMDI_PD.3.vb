@@ -89,6 +89,7 @@ Partial Public Class FrmMDI_PD
         Dim queryInfo As ExecuteQueryInfo = Security.Sql.ExecuteQuery(command)
         If queryInfo.Status <> ExecuteCommandStatus.Success Then
             [Error]("Ошибка чтения информации ПД.", queryInfo.Error, "ПД")
+            Return
         End If
 
         ' With no pdID no key is passed, so nothing is reselected by PD_ID. Otherwise the row with
@@ -281,7 +282,7 @@ Partial Public Class FrmMDI_PD
             ' Setting SplitterDistance outside the panel minimum sizes would throw, so such a
             ' layout is left unchanged.
             If avalSpaceMid < SplitContainerPD.Panel1MinSize Or
-                avalSpaceMid > SplitContainerPD.Width - SplitContainerPD.Panel2MinSize Then Return
+                avalSpaceMid > SplitContainerPD.Height - SplitContainerPD.Panel2MinSize Then Return
 
             SplitContainerPD.SplitterDistance = avalSpaceMid
 
