@@ -52,6 +52,7 @@ Public Class FrmMDI_SCHET : Implements MDI.IMDI
                 Dim result As ExecuteQueryInfo = Sql.ExecuteQuery(Query)
                 If Not result.Status = ExecuteCommandStatus.Completed Then
                     Message.Error("Ошибка чтения информации Счетов Клиента Банка.", result.Error, "Счета Клиента Банка")
+                    Exit Sub
                 End If
 
                 ' Passing a key makes the grid select that account after reloading. Nothing leaves
