@@ -447,7 +447,7 @@ Partial Public Class FrmMDI_UK
             Progress.Value = 0
             ' The bar is zero-based over the chosen rows, and it advances once for each row
             ' finished or ignored.
-            Progress.Maximum = rows.Count - 1
+            Progress.Maximum = Math.Max(rows.Count - 1, 0)
             Progress.Visible = True
 
             While i < rows.Count
