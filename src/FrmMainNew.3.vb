@@ -48,6 +48,7 @@ Partial Public Class FrmMainNew
             End If
             e.Graphics.SmoothingMode = System.Drawing.Drawing2D.SmoothingMode.AntiAlias
             e.Graphics.DrawString(row("N_PS").ToString(), e.Font, colorBrush, e.Bounds)
+            colorBrush.Dispose()
         End If
     End Sub
 #End Region
