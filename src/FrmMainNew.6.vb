@@ -76,8 +76,9 @@ Partial Public Class FrmMainNew
 
     Private Sub mnuChangeTypeSaveGraficFiles_Click(sender As Object, e As EventArgs) Handles mnuChangeTypeSaveGraficFiles.Click
         ' A new settings dialog is created on each click and shown modally.
-        Dim fGraf As New ELSANOR.FrmChangeTypeSaveGraficFiles
-        fGraf.ShowDialog()
+        Using fGraf As New ELSANOR.FrmChangeTypeSaveGraficFiles
+            fGraf.ShowDialog()
+        End Using
 
     End Sub
 
