@@ -42,8 +42,9 @@ Public Class FrmMassRecommendtoTransfer4512U
             .AddWithValue("@RESIDENT_ID", CInt(cmbResidents.SelectedValue))
         End With
         Dim qinfo As Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmd)
-        ' On a failed read the grid keeps whatever it showed before.
+        ' On a failed read the grid is emptied.
         If qinfo.Status <> Security.ExecuteCommandStatus.OK Then
+            GridUK.UpdateDataSource(New DataTable())
             Message.Error("Ошибка чтения информации Учтённых контрактов и договоров.", qinfo.Error, Me.Text)
             Exit Sub
         End If
