@@ -23,7 +23,7 @@ Public NotInheritable Class FrmMonth
         MonthCalendar.TodayDate = gBaseDate
         MonthCalendar.MinDate = Convert_DDdotMMdotYYYY_To_Date("01.01.1900")
         If _PrDateTime = True Then
-            MonthCalendar.MaxDate = Convert_DDdotMMdotYYYY_To_Date("30.12.9999")
+            MonthCalendar.MaxDate = DateTimePicker.MaximumDateTime
         Else
             MonthCalendar.MaxDate = Convert_DDdotMMdotYYYY_To_Date("05.06.2079")
         End If
