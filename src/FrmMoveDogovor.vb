@@ -248,6 +248,11 @@ Public Class FrmMoveDogovor
 
         ' The log must be open before the loop, since every contract's result is written to it.
         StartWriteProtocol()      'Открыть протокол
+        If Me.swProtocol Is Nothing Then
+            Me.Cursor = Cursors.Default
+            Me.pgMoveDogovor.Visible = False
+            Exit Sub
+        End If
 
         ' Each contract is moved on its own. A failure is counted and logged, and the loop goes on
         ' with the next one.
@@ -365,7 +370,7 @@ Public Class FrmMoveDogovor
 
         Catch ex As Exception
             ErrorMsg = ex.Message
-            ExistsResidentNamer = ""
+            ExistsResidentNamer = "-"
 
             Return False
         Finally
@@ -435,6 +440,8 @@ Public Class FrmMoveDogovor
             AppendProtocol("-------------------------------------------------------------------------------------------------------------------------------------------------------------------------------------------------------------------------", False)
 
         Catch ex As Exception
+            If Me.swProtocol IsNot Nothing Then Me.swProtocol.Dispose()
+            Me.swProtocol = Nothing
             Common.MsgError("Ошибка при подготовке протокола приёма: " + ex.Message, "")
         End Try
     End Sub
