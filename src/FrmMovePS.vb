@@ -244,6 +244,11 @@ Public Class FrmMovePS
 		' The protocol writer must be open before the loop, because every contract writes a row to
 		' it. EndWriteProtocol closes it.
 		StartWriteProtocol()
+		If swProtocol Is Nothing Then
+			pgMovePS.Visible = False
+			Me.Cursor = Cursors.Default
+			Exit Sub
+		End If
 
         For Each RowIndex As Integer In Me.gvUK.ChosenRowsIndex
 			' переносим текущий контракт (договор)
@@ -260,7 +265,7 @@ Public Class FrmMovePS
 			Dim ExistsResidentNamer As String = ""
 			' Each contract is a separate call, so a refused one does not stop the rest. An empty
 			' ExistsResidentNamer is logged as "new client created". MoveUK sets "-" on a refusal
-			' and "" on an exception, so an exception row is logged that way too.
+			' and on an exception, so neither row is logged that way.
 			Dim PS_IsAccepted As Boolean = MoveUK(BANK_ID, RESIDENT_ID, PS_ID, ErrorMsg, ExistsResidentNamer)
 
             ' пишем в протокол
@@ -347,7 +352,7 @@ Public Class FrmMovePS
             End If
         Catch ex As Exception
             ErrorMsg = ex.Message
-            ExistsResidentNamer = ""
+            ExistsResidentNamer = "-"
             Return False
         Finally
             ' The connection is opened and closed once per contract, including when the call
@@ -361,9 +366,10 @@ Public Class FrmMovePS
     End Sub
 
     Private Sub bClearFiltr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClearFiltr.Click
-        ' cmbResident is not reset directly. It returns to "< все >" only when a group change
-        ' reloads it.
+        ' cmbResident is also reset directly, because no group change is raised when the group
+        ' is already at "< все >".
         cmbGroup.SelectedIndex = 0
+        cmbResident.SelectedIndex = 0
 		cmbO_CLOSE.SelectedIndex = 0
         tbD_CLOSE_FROM.Text = ""
         tbD_CLOSE_TO.Text = ""
@@ -461,6 +467,8 @@ Public Class FrmMovePS
 			AppendProtocol("-----------------------------------------------------------------------------------------------------------------------------------------------------------------------------------")
 		Catch ex As Exception
 			MsgError("Ошибка при подготовке протокола приёма: " + ex.Message, "")
+			If swProtocol IsNot Nothing Then swProtocol.Dispose()
+			swProtocol = Nothing
 		End Try
 	End Sub
 
