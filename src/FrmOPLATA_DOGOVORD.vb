@@ -131,6 +131,8 @@ Public Class FrmOPLATA_DOGOVORD
                 tbREGNB2.Text = drow.Item("REGNB").ToString().Substring(5, 4)
             End If
 
+            ReadOplataDogovor = True
+
         End If
 
     End Function
@@ -750,6 +752,7 @@ Public Class FrmOPLATA_DOGOVORD
 
         frm.Tag = "List_KODOP"
         frm.ShowDialog()
+        frm.Dispose()
 
         If sKOD.Trim.Length > 0 Then
             cmbKODOP.Text = sKOD
