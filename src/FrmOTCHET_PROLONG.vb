@@ -112,6 +112,7 @@ Public Class FrmOTCHET_PROLONG
         ' FillListPS assigns DS only after a successful read, so after a failed read DS is still
         ' Nothing here.
         FillListPS(lRESIDENT_ID, DS, lGROUP_ID, lN_PS_S, lN_PS_PO, lTYPE_PS, lD_END_C, lD_END_PO)
+        If DS Is Nothing Then Exit Sub
         gridPS.UpdateDataSource(DS.Tables(0))
 
         'проверка помеченных пользователем строк в таблице выбора
@@ -371,7 +372,7 @@ Public Class FrmOTCHET_PROLONG
 
     Private Sub BtnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnClear.Click
         cmbGroups.SelectedIndex = 0
-        cmbResidents.SelectedIndex = 0
+        If cmbResidents.Items.Count > 0 Then cmbResidents.SelectedIndex = 0
         If cmbKodContract.Items.Count > 0 Then
             cmbKodContract.SelectedIndex = 0
         Else
