@@ -512,7 +512,7 @@ lExit:
         ' and whose part between "k" and the first "-" equals the INN, take the largest number
         ' after the "-" and add one. With k7701-1 and k7701-3 in the folder the result is 4. With
         ' no match DefaultIfEmpty(0) gives 1.
-        lastNumber = allWordFiles.Where(Function(filename) filename.Substring(0, 1) = "k" AndAlso filename.IndexOf("-") > 0 AndAlso filename.Substring(1, filename.IndexOf("-") - 1) = sINN).Select(Function(filename) CInt(filename.Substring(filename.IndexOf("-") + 1, filename.Length - filename.IndexOf("-") - 1))).DefaultIfEmpty(0).Max() + 1
+        lastNumber = allWordFiles.Where(Function(filename) filename.Length > 0 AndAlso filename.Substring(0, 1) = "k" AndAlso filename.IndexOf("-") > 0 AndAlso filename.Substring(1, filename.IndexOf("-") - 1) = sINN AndAlso Integer.TryParse(filename.Substring(filename.IndexOf("-") + 1), Nothing)).Select(Function(filename) Integer.Parse(filename.Substring(filename.IndexOf("-") + 1, filename.Length - filename.IndexOf("-") - 1))).DefaultIfEmpty(0).Max() + 1
 
         Return "k" + sINN + "-" + lastNumber.ToString
     End Function
