@@ -52,6 +52,8 @@ Partial Public Class FrmOTCHET_PS_EXCEL
                    ",  @D_PRED_PEREOF_END  = " & IIf(Me.TxtD_PRED_PEREOF_PO.Text.Trim.Length = 0, "NULL", Common.FormatDateForSQL(Me.TxtD_PRED_PEREOF_PO.Text.Trim)).ToString &
                    ",  @KVALK              = " & IIf(Me.cmbKVALK.Text.Trim.Length = 0, "NULL", "'" & Replace(Me.cmbKVALK.Text.Trim, "'", "''") & "'").ToString &
                    ",  @D_CALC             = " & IIf(Me.txtD_CALC.Text.Trim.Length = 0, "NULL", Common.FormatDateForSQL(Me.txtD_CALC.Text.Trim)).ToString
+            Dim cu As System.Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+            Dim appExcel As Object = Nothing
             Try
                 DS.Reset()
                 DS.Clear()
@@ -65,7 +67,7 @@ Partial Public Class FrmOTCHET_PS_EXCEL
                     BCCAS.Message.Information("Информация не найдена по указанным условиям отбора информации." & vbCrLf & "Измените условия отбора информации. ", Me.Text)
                     Exit Sub
                 End If
-                Dim appExcel As Object
+                appExcel = Nothing
                 Try
                     ' Excel is bound late through COM. Any failure here is reported as Excel not
                     ' being installed.
@@ -92,9 +94,10 @@ Partial Public Class FrmOTCHET_PS_EXCEL
                     DS.Reset()
                     DS.Clear()
                     BCCAS.Message.Information("Количество строк, возвращенных запросом, превышает 65 536." & vbCrLf & "MS Excel имеет ограничение - не более 65 536 строк." & vbCrLf & "Укажите дополнительные условия для уменьшения количества строк, возвращаемых запросом.", Me.Text)
+                    appExcel.Quit()
                     Exit Sub
                 End If
-                Dim cu As System.Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+                cu = Threading.Thread.CurrentThread.CurrentCulture
                 Dim dateInfo As System.Globalization.DateTimeFormatInfo = System.Threading.Thread.CurrentThread.CurrentCulture.DateTimeFormat
                 Dim numberInfo As System.Globalization.NumberFormatInfo = System.Threading.Thread.CurrentThread.CurrentCulture.NumberFormat
                 ' Excel is driven under en-US, while the user's own date and number formats are
@@ -284,7 +287,15 @@ Partial Public Class FrmOTCHET_PS_EXCEL
                 appExcel.Visible = True
             Catch exp As Exception
                 Common.MsgError("Ошибка при выполнении хранимой процедуры PS_RPT_PS_OPEN." & vbCrLf & exp.ToString, Me.Text)
+                If appExcel IsNot Nothing Then
+                    Try
+                        appExcel.DisplayAlerts = False
+                        appExcel.Quit()
+                    Catch
+                    End Try
+                End If
             Finally
+                Threading.Thread.CurrentThread.CurrentCulture = cu
                 ' This also runs after each Exit Sub inside the Try, so the early exits for no
                 ' rows, no Excel or too many rows still close the connection.
                 Common.gConString.Close()

@@ -185,6 +185,8 @@ Public Class Jobs11_ReportsTests
         End Using
         Dim days = CStr(CInt((Common.gBaseDate.Date - #12/31/2025#).TotalDays))
         Dim listed As New List(Of String)
+        ' Each list drives Excel under en-US and puts the thread's own culture back afterwards.
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture.Name, cultures As New List(Of String)
         For Each list In {"rbPS_Open", "rbPS_Work", "rbPS_To_Close"}
             Dim before = Directory.GetFiles(Path.GetTempPath(), "Книга*.xlsx").ToList()
             Dim form As New FrmOTCHET_PS_EXCEL()
@@ -193,6 +195,8 @@ Public Class Jobs11_ReportsTests
                           ChooseClient(form, client)
                           If list = "rbPS_Work" Then Field(Of TextBox)(form, "txtD_CALC").Text = "01.03.2024" : Field(Of TextBox)(form, "txtD_CALC_END").Text = "31.03.2024"
                       End Sub, "btnOpenInExcel_Click")
+            cultures.Add(list & " " & Threading.Thread.CurrentThread.CurrentCulture.Name)
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo(culture)
             ' Other tests may show workbooks meanwhile: the one of this list names the UK.
             For Each f In Directory.GetFiles(Path.GetTempPath(), "Книга*.xlsx").Except(before)
                 Using book As New ClosedXML.Excel.XLWorkbook(f)
@@ -203,6 +207,7 @@ Public Class Jobs11_ReportsTests
         Next
         ' Number, UK, client and the last column: days since the end, operations of the period, days since the end.
         Dim head = "1|" & nPS & "|ООО «Документы»|"
+        Assert.Equal({"rbPS_Open " & culture, "rbPS_Work " & culture, "rbPS_To_Close " & culture}, cultures)
         Assert.Equal({head & days, head & "1", head & days}, listed.Select(Function(l) String.Join("|", l.Split("|"c).Take(3)) & "|" & l.Split("|"c).Last()).ToArray())
     End Sub
 
