@@ -69,6 +69,8 @@ Partial Public Class FrmOTCHET_PS_EXCEL
                                                ",  @KVALK              = " & IIf(cmbKVALK.Text.Trim().Length = 0, "NULL", "@P_KVALK").ToString & _
                                                 ",  @D_CALC             = " & IIf(txtD_CALC.Text.Trim.Length = 0, "NULL", FormatDateForSQL(txtD_CALC.Text.Trim)).ToString
 
+        Dim Excel As Object = Nothing
+        Dim prevCulture As Globalization.CultureInfo = Nothing
         Try
             ' Reset drops any earlier tables and schema, so Fill always creates table 0 fresh.
             adoDataBase.Reset()
@@ -92,7 +94,6 @@ Partial Public Class FrmOTCHET_PS_EXCEL
                 Exit Sub
             End If
 
-            Dim Excel As Object
             Try
                 ' CreateObject fails when Excel is not registered on the machine. The report stops
                 ' there.
@@ -123,11 +124,12 @@ Partial Public Class FrmOTCHET_PS_EXCEL
                     Message.Information("Количество строк, возвращенных запросом, превышает 65 536." & vbCrLf & _
                                         "MS Excel имеет ограничение - не более 65 536 строк." & vbCrLf & _
                                         "Укажите дополнительные условия для уменьшения количества строк, возвращаемых запросом.", Me.Text)
+                    Excel.Quit()
                     Exit Sub
                 End If
             End If
 
-            Dim prevCulture As Globalization.CultureInfo = System.Threading.Thread.CurrentThread.CurrentCulture
+            prevCulture = System.Threading.Thread.CurrentThread.CurrentCulture
             Dim prevDFormat As Globalization.DateTimeFormatInfo = Threading.Thread.CurrentThread.CurrentCulture.DateTimeFormat
             Dim prevNFormat As Globalization.NumberFormatInfo = Threading.Thread.CurrentThread.CurrentCulture.NumberFormat
             ' Excel automation runs under the en-US culture. The user's own date and number
@@ -299,8 +301,20 @@ Partial Public Class FrmOTCHET_PS_EXCEL
             Excel.Visible = True
 
         Catch ex As System.Exception
+            If Excel IsNot Nothing Then
+                Try
+                    Excel.DisplayAlerts = False
+                    Excel.Quit()
+                    Runtime.InteropServices.Marshal.ReleaseComObject(Excel)
+                Catch
+                End Try
+                Excel = Nothing
+            End If
             Common.MsgError("Ошибка при выполнении хранимой процедуры PS_RPT_PS_TO_CLOSE." & vbCrLf & ex.ToString, Me.Text)
         Finally
+            If prevCulture IsNot Nothing Then
+                System.Threading.Thread.CurrentThread.CurrentCulture = prevCulture
+            End If
             ' Finally runs on every exit from the Try, including the Exit Sub paths for no data,
             ' no Excel and too many rows.
             gConString.Close()
