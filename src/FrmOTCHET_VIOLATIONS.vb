@@ -647,6 +647,7 @@ Public Class FrmOTCHET_VIOLATIONS
         frmMnth.ShowDialog()
         ' An empty sDate leaves the existing text unchanged.
         tbDATE_VIOLATION_C.Text = IIf(frmMnth.sDate.Trim.Length > 0, frmMnth.sDate.Trim, tbDATE_VIOLATION_C.Text)
+        frmMnth.Dispose()
     End Sub
 
     Private Sub btnMonth_DATE_VIOLATION_PO_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMonth_DATE_VIOLATION_PO.Click
@@ -654,6 +655,7 @@ Public Class FrmOTCHET_VIOLATIONS
         frmMnth = New FrmMonth(tbDATE_VIOLATION_PO.Text.Trim, False)
         frmMnth.ShowDialog()
         tbDATE_VIOLATION_PO.Text = IIf(frmMnth.sDate.Trim.Length > 0, frmMnth.sDate.Trim, tbDATE_VIOLATION_PO.Text)
+        frmMnth.Dispose()
     End Sub
 
     Private Sub btnMonth_DATE_DEF_VIOLATION_C_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMonth_DATE_DEF_VIOLATION_C.Click
@@ -661,6 +663,7 @@ Public Class FrmOTCHET_VIOLATIONS
         frmMnth = New FrmMonth(tbDATE_DEF_VIOLATION_C.Text.Trim, False)
         frmMnth.ShowDialog()
         tbDATE_DEF_VIOLATION_C.Text = IIf(frmMnth.sDate.Trim.Length > 0, frmMnth.sDate.Trim, tbDATE_DEF_VIOLATION_C.Text)
+        frmMnth.Dispose()
     End Sub
 
     Private Sub btnMonth_DATE_DEF_VIOLATION_PO_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMonth_DATE_DEF_VIOLATION_PO.Click
@@ -668,6 +671,7 @@ Public Class FrmOTCHET_VIOLATIONS
         frmMnth = New FrmMonth(tbDATE_DEF_VIOLATION_PO.Text.Trim, False)
         frmMnth.ShowDialog()
         tbDATE_DEF_VIOLATION_PO.Text = IIf(frmMnth.sDate.Trim.Length > 0, frmMnth.sDate.Trim, tbDATE_DEF_VIOLATION_PO.Text)
+        frmMnth.Dispose()
 
     End Sub
 
@@ -676,6 +680,7 @@ Public Class FrmOTCHET_VIOLATIONS
         frmMnth = New FrmMonth(tbDATE_CRT_VIOLATION_C.Text.Trim, False)
         frmMnth.ShowDialog()
         tbDATE_CRT_VIOLATION_C.Text = IIf(frmMnth.sDate.Trim.Length > 0, frmMnth.sDate.Trim, tbDATE_CRT_VIOLATION_C.Text)
+        frmMnth.Dispose()
 
 
     End Sub
@@ -685,6 +690,7 @@ Public Class FrmOTCHET_VIOLATIONS
         frmMnth = New FrmMonth(tbDATE_CRT_VIOLATION_PO.Text.Trim, False)
         frmMnth.ShowDialog()
         tbDATE_CRT_VIOLATION_PO.Text = IIf(frmMnth.sDate.Trim.Length > 0, frmMnth.sDate.Trim, tbDATE_CRT_VIOLATION_PO.Text)
+        frmMnth.Dispose()
     End Sub
 
     ''' <summary>
