@@ -35,6 +35,7 @@ Partial Public Class FrmOTCHET_VIOLATIONS_173_19_1_EXCEL
 
 
         Dim APOKAZ As Integer
+        Dim CP1 As CultureInfo = Thread.CurrentThread.CurrentCulture
 
 
         VIOLATIONS_173_19_1_1 = True
@@ -163,8 +164,9 @@ Partial Public Class FrmOTCHET_VIOLATIONS_173_19_1_EXCEL
 
             If VK.ExcelExt = "xls" Then
                 ' An .xls sheet holds at most 65,536 rows. The count covers contracts, violations
-                ' and documents together, since each takes one sheet row.
-                If Rec_Count > 65536 Then
+                ' and documents together, since each takes one sheet row. Data starts at row 4,
+                ' and the formatted ranges reach row Rec_Count + 4.
+                If Rec_Count > 65536 - 4 Then
                     DS.Reset()
                     DS.Clear()
                     BCCAS.Message.Information("Количество строк, возвращенных запросом, превышает 65 536." & vbCrLf & _
@@ -177,7 +179,7 @@ Partial Public Class FrmOTCHET_VIOLATIONS_173_19_1_EXCEL
             Dim iRow As Integer
 
             'Запоминаем текушие разделители
-            Dim CP1 As CultureInfo = Thread.CurrentThread.CurrentCulture
+            CP1 = Thread.CurrentThread.CurrentCulture
             Dim DTF1 As DateTimeFormatInfo = Thread.CurrentThread.CurrentCulture.DateTimeFormat
             Dim NNF1 As NumberFormatInfo = Thread.CurrentThread.CurrentCulture.NumberFormat
 
@@ -655,6 +657,7 @@ Partial Public Class FrmOTCHET_VIOLATIONS_173_19_1_EXCEL
         Catch Ex As Exception
             MsgError("Ошибка при выполнении хранимой процедуры VIOLATIONS_173_19_1_EXCEL." & vbCrLf & Ex.ToString, Text)
         Finally
+            Thread.CurrentThread.CurrentCulture = CP1
             ' The adapter runs on this shared connection. Finally closes it on every path,
             ' including the Return False and Exit Function exits.
             Call gConString.Close()

@@ -754,6 +754,8 @@ Public Class Jobs11_CalcReportsTests
         Dim account = Insert(db.ConnectionString(), "SCHET_INSERT", "@SCHET_ID", "@RESIDENT_ID", client, "@N_SCHET", "40702840100000000173", "@D_OPEN", #1/15/2025#, "@KODV", "840", "@UID", BCCAS.Current.User.UID)
         Payment(client, "@PS_ID", uk, "@SCHET_ID", account, "@KODOP", "11100", "@SUMP", 100D, "@D_REFER", #3/10/2025#)
         Dim before = Directory.GetFiles(Path.GetTempPath(), "Книга*.xlsx").ToList()
+        ' Both items drive Excel under en-US and put the thread's own culture back afterwards.
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture.Name, after As String = Nothing
         Dim main = MainWindow()
         Using answers = New ModalAnswers().Answer(Of FrmOTCHET_VIOLATIONS_173_19_1_EXCEL)(
             Sub(f)
@@ -762,12 +764,15 @@ Public Class Jobs11_CalcReportsTests
                 f.chk173_1_2.Checked = True
                 f.chkVSend.Checked = True
                 f.btnOpenInExcel.PerformClick()
+                after = Threading.Thread.CurrentThread.CurrentCulture.Name
+                Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo(culture)
             End Sub)
             Try
                 Run(main, "mnuVIOLATIONS_173_19_1_EXCEL_Click")
             Finally
                 CloseMainWindow()
             End Try
+            Assert.Equal(culture, after)
             Assert.True(answers.Texts.Count = 0, String.Join(" | ", answers.Texts))
         End Using
         ' Other tests may show workbooks meanwhile: the one of this report lists the client's UK.
