@@ -31,6 +31,8 @@ Partial Public Class FrmOTCHET_VIOLATIONS_173_19_1_EXCEL
         Dim sVNotSend As String = "NULL"
         Dim sVSend As String = "NULL"
         Dim sVNotDef As String = "NULL"
+        Dim xlsapp As Object = Nothing
+        Dim CurentCulture As System.Globalization.CultureInfo = System.Threading.Thread.CurrentThread.CurrentCulture
 
         VIOLATIONS_173_19_1_2 = True
 
@@ -116,7 +118,6 @@ Partial Public Class FrmOTCHET_VIOLATIONS_173_19_1_EXCEL
             sdaData.Fill(dtData)
             ' An empty first set skips Excel entirely and is the only path that returns False.
             If dtData.Tables(0).Rows.Count > 0 Then
-                Dim xlsapp As Object
 
                 Dim xlsWB As Object
                 Dim xlsSheet As Object
@@ -157,12 +158,13 @@ Partial Public Class FrmOTCHET_VIOLATIONS_173_19_1_EXCEL
                         dtData.Clear()
                         BCCAS.Message.Information("Количество строк, возвращенных запросом, превышает 65 536." & vbCrLf & "MS Excel имеет ограничение - не более 65 536 строк." & vbCrLf & "Укажите дополнительные условия для уменьшения количества строк, возвращаемых запросом.", Me.Text)
 
+                        QuitExcel(xlsapp)
+                        xlsapp = Nothing
                         Exit Function
                     End If
                 End If
 
                 ' Установка формата даты для Excel-отчета, т.к. стандартные объекты дают формат даты для России - ДД.ММ.ГГГГ
-                Dim CurentCulture As System.Globalization.CultureInfo = System.Threading.Thread.CurrentThread.CurrentCulture
                 Dim CurentDateTimeFormatInfo As System.Globalization.DateTimeFormatInfo = System.Threading.Thread.CurrentThread.CurrentCulture.DateTimeFormat
                 Dim CurentNumberFormatInfo As System.Globalization.NumberFormatInfo = System.Threading.Thread.CurrentThread.CurrentCulture.NumberFormat
                 ' The culture name changes to en-US, but the user's own date and number formats
@@ -621,13 +623,27 @@ Partial Public Class FrmOTCHET_VIOLATIONS_173_19_1_EXCEL
 
         Catch ex As Exception
             Common.MsgError("Ошибка при выполнении хранимой процедуры VIOLATIONS_173_19_1_EXCEL." & vbCrLf & ex.ToString, Me.Text)
+            If xlsapp IsNot Nothing Then
+                QuitExcel(xlsapp)
+                xlsapp = Nothing
+            End If
         Finally
             ' Runs on every exit from the Try, including both Exit Function paths.
+            System.Threading.Thread.CurrentThread.CurrentCulture = CurentCulture
             gConString.Close()
         End Try
 
 
     End Function
+
+    Private Sub QuitExcel(ByVal xlsapp As Object)
+        Try
+            xlsapp.DisplayAlerts = False
+            xlsapp.Quit()
+            Marshal.ReleaseComObject(xlsapp)
+        Catch
+        End Try
+    End Sub
 
 #End Region
 
