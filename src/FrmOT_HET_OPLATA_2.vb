@@ -617,7 +617,7 @@ Partial Class FrmOTСHET_OPLATA_2
 
         ' проверка корректности диапазона
         If Len(txtNPP_C.Text.Trim()) <> 0 And Len(txtNPP_PO.Text.Trim()) <> 0 Then
-            If CInt(txtNPP_C.Text) > CInt(txtNPP_PO.Text) Then
+            If Val(txtNPP_C.Text.Trim()) > Val(txtNPP_PO.Text.Trim()) Then
                 Beep()
                 MsgBox("Неверный диапазон № п/п.", MsgBoxStyle.Exclamation, Me.Text)
                 Me.txtNPP_C.Focus()
