@@ -77,7 +77,7 @@ Partial Public Class FrmOplataD
 
             Dim SQLCheckOplataViolations As String = ""
             ' @PR_CASH uses If rather than IIf because IIf evaluates both branches. With If,
-            ' Substring(0, 2) is not evaluated when the combo is empty or disabled. A text
+            ' the Substring call is not evaluated when the combo is empty or disabled. A text
             ' starting with "AB" sends 'AB'.
             SQLCheckOplataViolations += "EXECUTE OPLATA_CHECK_VIOLATIONS  @BANK_ID" + vbTab + "    = " + BCCAS.Current.Bank.ID.ToString + ",  " +
                                         "@RESIDENT_ID   = " + _resident_id.ToString + ",  " +
@@ -112,7 +112,7 @@ Partial Public Class FrmOplataD
                                         " @COUNT_DAYS_VAL_PROD = " + IIf(Len(tbCOUNT_DAYS_VAL_PROD.Text.Trim()) = 0, "NULL", "@P_COUNT_DAYS_VAL_PROD") + ", " +
                                         " @NOT_VAL_PROD        = " + IIf(chkNOT_VAL_PROD.Checked = True, "1", "NULL") + ", " +
                                         " @D_CASH_IMPORT = " + IIf(Len(tbD_CASH_IMPORT.Text.Trim()) = 0, "NULL", FormatDateForSQL(tbD_CASH_IMPORT.Text.Trim())) + ", " +
-                                        " @PR_CASH       = " + If((cmbPR_CASH.Enabled = True) And (cmbPR_CASH.Text.Length > 0), "'" + FormatApostropheForSQL(cmbPR_CASH.Text.Substring(0, 2)) + "'", "NULL") + ", " +
+                                        " @PR_CASH       = " + If((cmbPR_CASH.Enabled = True) And (cmbPR_CASH.Text.Length > 0), "'" + FormatApostropheForSQL(cmbPR_CASH.Text.Substring(0, Math.Min(2, cmbPR_CASH.Text.Length))) + "'", "NULL") + ", " +
                                         " @D_CASH_SCHET_KASSA = " + IIf(Len(tbD_CASH_SCHET_KASSA.Text.Trim()) = 0, "NULL", FormatDateForSQL(tbD_CASH_SCHET_KASSA.Text.Trim())) + ", " +
                                         " @D_ACCEPT      = " + IIf(Len(tbD_ACCEPT.Text.Trim()) = 0, "NULL", FormatDateForSQL(tbD_ACCEPT.Text.Trim())) + ", " +
                                         " @PR_NOT_BANK_UK = " + IIf(chkPR_NOT_BANK_UK.Checked = False, "NULL", "'*'") + ", " +
