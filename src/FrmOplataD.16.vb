@@ -146,6 +146,7 @@ Partial Public Class FrmOplataD
     End If
     FirstForm.Tag = "List_KODOP"
     FirstForm.ShowDialog()
+    FirstForm.Dispose()
 
     If Common.sKOD.Trim.Length > 0 Then
       Me.cmbKODOP.Text = Common.sKOD
@@ -163,6 +164,7 @@ Partial Public Class FrmOplataD
     End If
     FirstForm.Tag = "List_VID_USLUG"
     FirstForm.ShowDialog()
+    FirstForm.Dispose()
 
     If Common.sKOD.Trim.Length > 0 Then
       ' An unknown code gives index -1, which clears the selection.
@@ -312,6 +314,7 @@ Partial Public Class FrmOplataD
     End If
     FirstForm.Tag = "List_F402_KODOP"
     FirstForm.ShowDialog()
+    FirstForm.Dispose()
     If Common.sKOD.Trim.Length > 0 Then
       Me.cmbF402_KODOP.Text = Common.sKOD
     End If
