@@ -331,6 +331,7 @@ Partial Public Class FrmOplataD
         BtnAdd.Enabled = (If(_userOperation = Action.Add AndAlso
                               MDI.IsAccess(MDI.MDIForm.Oplata, BCCAS.Security.User.Access.View) Or
                               _userOperation = Action.Edit AndAlso MDI.IsAccess(MDI.MDIForm.Oplata, BCCAS.Security.User.Access.ViewEdit) AndAlso Not PrReadOnly, True, False))
+        If Current.User.IsAUDIT Then BtnAdd.Enabled = False
 
         BtnAutor.Text = If(tbD_AUTHORISE.Text.Length > 0, "Отменить авторизацию", "Авторизовать")
         ' Authorisation needs edit mode, ViewEdit access and a load date. The caption switches to
