@@ -134,7 +134,7 @@ Partial Public Class FrmOplataD
             If IsDBNull(dt.Rows(0).Item("D_UVED")) Then
                 'для отображение даты передоверки на Форме 103
 
-                If CInt(dt.Rows(0).Item("DIRECTION")) = 2 AndAlso Not IsDBNull(dt.Rows(0).Item("D_SPR")) AndAlso dt.Rows(0).Item("VALP") <> "643" Then
+                If Not IsDBNull(dt.Rows(0).Item("DIRECTION")) AndAlso CInt(dt.Rows(0).Item("DIRECTION")) = 2 AndAlso Not IsDBNull(dt.Rows(0).Item("D_SPR")) AndAlso dt.Rows(0).Item("VALP") <> "643" Then
                     tbD_PLAT.Text = Format(dt.Rows(0).Item("D_SPR"), "dd.MM.yyyy")
                 Else
                     tbD_PLAT.Text = ""
@@ -253,7 +253,7 @@ Partial Public Class FrmOplataD
             End If
 
             'define the brushes that will paint the text according to the states of the item
-            Dim bsh As Brush = New SolidBrush(Color.Black)
+            Dim bsh As Brush = Nothing
             ' DroppedDown converts to -1 (all bits) or 0, so the result is nonzero only when the
             ' item has the Selected state and the list is open.
             If (e.State And DrawItemState.Selected And cmbPS.DroppedDown) Then
@@ -270,6 +270,7 @@ Partial Public Class FrmOplataD
 
             'drawthe string of the respective item indexed
             e.Graphics.DrawString(cmbPS.Items(e.Index).ToString, cmbPS.Font, bsh, e.Bounds.X, e.Bounds.Y + 1)
+            bsh.Dispose()
 
 
         End If
