@@ -72,14 +72,14 @@ Partial Public Class FrmOplataD
           ' digit of the direction agree. Code 99010 with type "1" matches for direction 1 or 2
           ' with "5" or "6". For example, code "40010", direction "2…" and index 19 = "5" takes
           ' this branch. Both branches run the same check and differ only in the warning text.
-          If (cmbKODOP.Text.Trim = "40010" Or cmbKODOP.Text.Trim = "40020") And cmbDIRECTION.Text.Trim.Substring(0, 1) = "2" And cmbPS.Text.Trim.Substring(19, 1) = "5" Or
+          If cmbPS.Text.Trim.Length >= 20 AndAlso ((cmbKODOP.Text.Trim = "40010" Or cmbKODOP.Text.Trim = "40020") And cmbDIRECTION.Text.Trim.Substring(0, 1) = "2" And cmbPS.Text.Trim.Substring(19, 1) = "5" Or
              (cmbKODOP.Text.Trim = "41010" Or cmbKODOP.Text.Trim = "41020") And cmbDIRECTION.Text.Trim.Substring(0, 1) = "1" And cmbPS.Text.Trim.Substring(19, 1) = "6" Or
              cmbKODOP.Text.Trim = "99010" And cmbDIRECTION.Text.Trim.Substring(0, 1) = "2" And L_Str_Tmp.Substring(0, 1) = "1" And cmbPS.Text.Trim.Substring(19, 1) = "5" Or
              cmbKODOP.Text.Trim = "99010" And cmbDIRECTION.Text.Trim.Substring(0, 1) = "1" And L_Str_Tmp.Substring(0, 1) = "1" And cmbPS.Text.Trim.Substring(19, 1) = "6" Or
              (cmbKODOP.Text.Trim = "43010" Or cmbKODOP.Text.Trim = "43020") And cmbDIRECTION.Text.Trim.Substring(0, 1) = "1" And cmbPS.Text.Trim.Substring(19, 1) = "5" Or
              (cmbKODOP.Text.Trim = "42010" Or cmbKODOP.Text.Trim = "42020") And cmbDIRECTION.Text.Trim.Substring(0, 1) = "2" And cmbPS.Text.Trim.Substring(19, 1) = "6" Or
              cmbKODOP.Text.Trim = "99010" And cmbDIRECTION.Text.Trim.Substring(0, 1) = "1" And L_Str_Tmp.Substring(0, 1) = "1" And cmbPS.Text.Trim.Substring(19, 1) = "5" Or
-             cmbKODOP.Text.Trim = "99010" And cmbDIRECTION.Text.Trim.Substring(0, 1) = "2" And L_Str_Tmp.Substring(0, 1) = "1" And cmbPS.Text.Trim.Substring(19, 1) = "6" Then
+             cmbKODOP.Text.Trim = "99010" And cmbDIRECTION.Text.Trim.Substring(0, 1) = "2" And L_Str_Tmp.Substring(0, 1) = "1" And cmbPS.Text.Trim.Substring(19, 1) = "6") Then
             REC = CHECK_F2_R62_G3_DATE_PS(L_Str_BackDat)
             ' A failed check with no date returned gives no prompt, and REC stays False.
             If Not REC And L_Str_BackDat.Trim.Length > 0 Then
