@@ -215,6 +215,7 @@ Partial Public Class FrmOplataD
                     CHECK_D_END_PS = False
             End Select
         Catch ex As Exception
+            CHECK_D_END_PS = False
             MsgError("Ошибка при выполнении процедуры CHECK_D_END." & vbNewLine & ex.ToString, Me.Text)
         Finally
             gConString.Close()
@@ -253,6 +254,7 @@ Partial Public Class FrmOplataD
                     CHECK_F2_R62_G3_DATE_PS = False
             End Select
         Catch ex As Exception
+            CHECK_F2_R62_G3_DATE_PS = False
             MsgError("Ошибка при выполнении процедуры OPLATA_CHECK_F2_R62_G3_DATE_PS." & vbNewLine & ex.ToString, Me.Text)
         Finally
             gConString.Close()
@@ -311,6 +313,7 @@ Partial Public Class FrmOplataD
                     Check_DATE_and_D_END = False
             End Select
         Catch ex As Exception
+            Check_DATE_and_D_END = False
             MsgError("Ошибка при выполнении процедуры Check_DATE_and_D_END." & vbNewLine & ex.ToString, Me.Text)
         Finally
             gConString.Close()
@@ -351,6 +354,7 @@ Partial Public Class FrmOplataD
                     CHECK_D_CLOSE_PS = False
             End Select
         Catch ex As Exception
+            CHECK_D_CLOSE_PS = False
             MsgError("Ошибка при выполнении процедуры CHECK_D_CLOSE." & vbNewLine & ex.ToString, Me.Text)
         Finally
             gConString.Close()
@@ -487,6 +491,7 @@ Partial Public Class FrmOplataD
                     CHECK_TYPE_SCHET = False
             End Select
         Catch ex As Exception
+            CHECK_TYPE_SCHET = False
             MsgError("Ошибка при выполнении процедуры SCHET_CHECK_FILL_TYPE." & vbNewLine & ex.ToString, Me.Text)
         Finally
             gConString.Close()
