@@ -13,7 +13,7 @@ Public Class FrmOplata_DT
 
 
     '.....Обработка кнопок перехода строки вверх-вниз.....
-    Private intSelectedIndex
+    Private intSelectedIndex = -1
     ''' <summary>
     ''' -1 means the status was not changed on this form, and it is then sent as NULL.
     ''' </summary>
@@ -196,6 +196,7 @@ Public Class FrmOplata_DT
                 ctrlError = cmbVALK
                 Throw New Exception("Буквенный код валюты цены договора (контракта) отсутствует в справочнике.")
             Else
+                ctrlError = tbG222
                 Try
                     ' CDbl throws on empty or non-numeric text, and the catch turns that into the
                     ' same message as a value of zero or less. For example, "0", "" and "abc" all
@@ -672,6 +673,10 @@ Public Class FrmOplata_DT
 
     Private Sub btnPrevDTEdit_Click(sender As Object, e As EventArgs) Handles btnPrevDTEdit.Click
         ' The item at the remembered index is overwritten with the typed text.
+        If intSelectedIndex = -1 Then
+            MsgBox("Выберите предшествующий номер ДТ.", MsgBoxStyle.Exclamation, Me.Text)
+            Return
+        End If
         cmbPrevDT.Items.Item(intSelectedIndex) = cmbPrevDT.Text
         DefEnabledBottonMove()
     End Sub
@@ -688,6 +693,7 @@ Public Class FrmOplata_DT
             cmbPrevDT.Items(cmbPrevDT.SelectedIndex - 1) = strSelectedItem
             cmbPrevDT.Items(cmbPrevDT.SelectedIndex) = strPrevItem
             cmbPrevDT.SelectedIndex -= 1
+            intSelectedIndex = cmbPrevDT.SelectedIndex
             DefEnabledBottonMove()
         End If
     End Sub
@@ -703,6 +709,7 @@ Public Class FrmOplata_DT
             cmbPrevDT.Items(cmbPrevDT.SelectedIndex + 1) = strSelectedItem
             cmbPrevDT.Items(cmbPrevDT.SelectedIndex) = strNextItem
             cmbPrevDT.SelectedIndex += 1
+            intSelectedIndex = cmbPrevDT.SelectedIndex
             DefEnabledBottonMove()
         End If
     End Sub

@@ -364,6 +364,46 @@ Public Class Jobs07_PaymentEditorTests
         End Using
     End Sub
 
+    ' 7.3: in the declaration being added two previous DT numbers are entered, the second moved up and corrected; the
+    ' correction replaces the number moved, not its neighbour, and both are saved with the declaration.
+    <Fact>
+    Public Sub PaymentDeclarations_APreviousNumberMovedUpAndCorrected_IsTheOneChanged()
+        Using jobs As New DocumentJobs(db)
+            Dim opl = Payment(jobs, 1, 100D, kodop:="61210")
+            Dim list = jobs.Open(Of FrmMDI_OPLATA)(MDI.MDIForm.Oplata)
+            Using answers = New ModalAnswers With {.Yes = True}
+                answers.Answer(Of FrmOplataD)(
+                    Sub(f)
+                        ShowTab(Control(Of DataGridView)(f, "gridDT"))
+                        Control(Of Button)(f, "btnDTAdd").PerformClick()
+                    End Sub)
+                answers.Answer(Of FrmOplata_DT)(
+                    Sub(d)
+                        Control(Of TextBox)(d, "tbND").Text = "10702010/040324/0012345"
+                        Control(Of TextBox)(d, "tbG0121").Text = "40"
+                        Dim valk = Control(Of ComboBox)(d, "cmbVALK")
+                        valk.SelectedIndex = valk.FindStringExact("USD")
+                        Control(Of TextBox)(d, "tbG222").Text = "100"
+                        Control(Of TextBox)(d, "tbG28221").Text = "010"
+                        Control(Of TextBox)(d, "tbG28212").Text = "00"
+                        Dim prev = Control(Of ComboBox)(d, "cmbPrevDT")
+                        ShowTab(prev)
+                        prev.Text = "10702010/010324/0000001"
+                        Control(Of Button)(d, "btnPrevDTAdd").PerformClick()
+                        prev.Text = "10702010/010324/0000002"
+                        Control(Of Button)(d, "btnPrevDTAdd").PerformClick()
+                        Control(Of Button)(d, "btnUpPrevDT").PerformClick()
+                        prev.Text = "10702010/010324/0000003"
+                        Control(Of Button)(d, "btnPrevDTEdit").PerformClick()
+                        Control(Of Button)(d, "btnSave").PerformClick()
+                    End Sub)
+                list.Edit()
+            End Using
+            Dim numbers = jobs.Rows("OPLATA_DT_G40_SELECT", "@OPL_ID", opl).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("ND"))).ToArray()
+            Assert.Equal({"10702010/010324/0000003", "10702010/010324/0000001"}, numbers)
+        End Using
+    End Sub
+
     ' 7.2: «+» beside the counterparty and beside the account abroad open their cards (FrmIn_PartnerD,
     ' FrmZARUBEZH_SCHETD); what is saved there is listed and chosen in the payment.
     <Fact>
