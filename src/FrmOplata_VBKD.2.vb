@@ -23,8 +23,11 @@ Partial Public Class FrmOplata_VBKD
             Message.Error("Ошибка чтения информации платежа из переводной ВБК.", result.Error, Text)
             Return Nothing
         End If
-        ' This assumes the procedure returned at least one row for the id. An empty result with OK
-        ' status throws here.
+        ' An empty result with OK status means the payment is no longer there.
+        If result.DT Is Nothing OrElse result.DT.Rows.Count = 0 Then
+            Message.Error("Платёж из переводной ВБК не найден.", Text)
+            Return Nothing
+        End If
         Return result.DT.Rows(0)
     End Function
 
@@ -57,6 +60,10 @@ Partial Public Class FrmOplata_VBKD
         Dim row As DataRow = Nothing
         If OPL_ID > 0 Then
             row = ReadOplataVBK(OPL_ID)
+            If row Is Nothing Then
+                Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
+                Return
+            End If
         End If
         If row Is Nothing Then
             ' A new record defaults to index 2 when the base date is on or after 01.03.2018, and
@@ -431,10 +438,10 @@ Partial Public Class FrmOplata_VBKD
             cmbZARUBEZH_SCHET.SelectedValue = -1
 
             ' When PRIZ_138 is 0, the country-in-bank fields are editable only for passport
-            ' character 5 or 6. Here the untrimmed text is indexed.
-            cmbKODS_IN_BANK.Enabled = (tbN_PS.Text.Substring(19, 1) = "5" Or tbN_PS.Text.Substring(19, 1) = "6")
-            txtKodsInBank.Enabled = (tbN_PS.Text.Substring(19, 1) = "5" Or tbN_PS.Text.Substring(19, 1) = "6")
-            cmbKodsInBank_CountryName.Enabled = (tbN_PS.Text.Substring(19, 1) = "5" Or tbN_PS.Text.Substring(19, 1) = "6")
+            ' character 5 or 6. Here the untrimmed text is indexed; short text gives no match.
+            cmbKODS_IN_BANK.Enabled = (Mid(tbN_PS.Text, 20, 1) = "5" Or Mid(tbN_PS.Text, 20, 1) = "6")
+            txtKodsInBank.Enabled = (Mid(tbN_PS.Text, 20, 1) = "5" Or Mid(tbN_PS.Text, 20, 1) = "6")
+            cmbKodsInBank_CountryName.Enabled = (Mid(tbN_PS.Text, 20, 1) = "5" Or Mid(tbN_PS.Text, 20, 1) = "6")
         End If
     End Sub
 
