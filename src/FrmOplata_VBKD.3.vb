@@ -430,10 +430,10 @@ Partial Public Class FrmOplata_VBKD
         cmbKODOP.Items.Clear()
 
         DS_KODOP.Clear()
-        ' Substring(19, 1) needs at least 20 characters after trimming. Shorter text raises an
-        ' exception here on each keystroke. Character 20 is the same one Mid(tbN_PS.Text, 20, 1)
+        ' Substring(19, 1) needs at least 20 characters after trimming. Shorter text skips the
+        ' load and leaves the list empty. Character 20 is the same one Mid(tbN_PS.Text, 20, 1)
         ' reads (1-based), e.g. "7" in "1234567890123456789701".
-        If Read_VIDOP_DS_2(cmbKODOP, DS_KODOP, tbN_PS.Text.Trim.Substring(19, 1), h) = 0 Then
+        If tbN_PS.Text.Trim.Length >= 20 AndAlso Read_VIDOP_DS_2(cmbKODOP, DS_KODOP, tbN_PS.Text.Trim.Substring(19, 1), h) = 0 Then
             ' When the reader returns 0, the selection is reset so no code from the previous list
             ' stays shown.
             cmbKODOP.SelectedIndex = -1
@@ -494,6 +494,7 @@ Partial Public Class FrmOplata_VBKD
                 cmbKODOP.SelectedIndex = -1
             End If
         End If
+        trace_local.Dispose()
 
     End Sub
 
@@ -516,6 +517,7 @@ Partial Public Class FrmOplata_VBKD
 
         trace_local.Tag = "List_KODOP"
         trace_local.ShowDialog()
+        trace_local.Dispose()
 
         If sKOD.Trim.Length > 0 Then
             ' Assigning Text raises TextChanged, which blanks the hint, so the name is written
