@@ -11,7 +11,7 @@ Partial Public Class FrmOplata_VBKD
         Dim sDataSet As New DataSet()
 
         Dim pDIRECTION As String = ""
-        Dim pREGNB As String = ""
+        Dim pREGNB As String = "NULL"
         Dim pTYPE As String = ""
         Dim pTYPE_99010 As String = ""
 
