@@ -8,27 +8,27 @@ Partial Public Class FrmOplata_VBKD
         Dim ds As New DataSet
         Dim lRc As Integer
         Dim pDirection As String = ""
-        Dim pRegn As String = ""
+        Dim pRegn As String = "NULL"
         Dim pTYPE As String = "" '* если тип документа = "23", "24" то TYPE = 1-й символ (M, I, A), ост. поля = NULL
         Dim pTYPE_99010 As String = "" '* если тип документа = "99010", то TYPE_99010 = 1-й символ (D, R, I) 
 
         '* определяем направление
-        If cmbDIRECTION.Text.Trim.Length = 0 Then pDirection = "NULL" Else pDirection = "'" & cmbDIRECTION.Text.Trim.Substring(0, 1) & "'"
+        If cmbDIRECTION.Text.Trim.Length = 0 Then pDirection = "NULL" Else pDirection = "'" & Common.FormatApostropheForSQL(cmbDIRECTION.Text.Trim.Substring(0, 1)) & "'"
 
         '* проверяем рег. номер, если заполнено, то рег. номер на кого + рег. номер проходимости
         If tbREGNB1.Text.Length > 0 And tbREGNB2.Text.Length > 0 Then
-            pRegn = "'" & tbREGNB1.Text & "/" & tbREGNB2.Text & "'"
+            pRegn = "'" & Common.FormatApostropheForSQL(tbREGNB1.Text & "/" & tbREGNB2.Text) & "'"
         End If
 
         '* определяем тип
-        If cmbTYPE.Text.Trim.Length = 0 Then pTYPE = "NULL" Else pTYPE = "'" & cmbTYPE.Text.Trim.Substring(0, 1) & "'"
+        If cmbTYPE.Text.Trim.Length = 0 Then pTYPE = "NULL" Else pTYPE = "'" & Common.FormatApostropheForSQL(cmbTYPE.Text.Trim.Substring(0, 1)) & "'"
         '* определяем тип 99010
-        If cmbTYPE_99010.Text.Trim.Length = 0 Then pTYPE_99010 = "NULL" Else pTYPE_99010 = "'" & cmbTYPE_99010.Text.Trim.Substring(0, 1) & "'"
+        If cmbTYPE_99010.Text.Trim.Length = 0 Then pTYPE_99010 = "NULL" Else pTYPE_99010 = "'" & Common.FormatApostropheForSQL(cmbTYPE_99010.Text.Trim.Substring(0, 1)) & "'"
 
         If pTYPE <> "NULL" Or pTYPE_99010 <> "NULL" Then
-            pKODOP_XML = "'" & cmbKODOP.Text.Trim & "_" & IIf(pTYPE = "NULL", pTYPE_99010.Substring(1, 1), pTYPE.Substring(1, 1)) & "'"
+            pKODOP_XML = "'" & Common.FormatApostropheForSQL(cmbKODOP.Text.Trim & "_" & IIf(pTYPE = "NULL", pTYPE_99010.Substring(1, 1), pTYPE.Substring(1, 1))) & "'"
         Else
-            pKODOP_XML = "'" & cmbKODOP.Text.Trim & "'"
+            pKODOP_XML = "'" & Common.FormatApostropheForSQL(cmbKODOP.Text.Trim) & "'"
         End If
 
         If Check() Then
@@ -38,18 +38,18 @@ Partial Public Class FrmOplata_VBKD
                                              " @PS_ID        = " & PS_ID.ToString & ", " & _
                                              " @NPP_VBK      = NULL, " & _
                                              " @DIRECTION    = " & pDirection & ", " & _
-                                             " @KODOP        = '" & cmbKODOP.Text + "', " & _
+                                             " @KODOP        = '" & Common.FormatApostropheForSQL(cmbKODOP.Text) + "', " & _
                                              " @KODOP_XML    = " & pKODOP_XML & ", " & _
-                                             " @VALP         = '" & cmbVALP.Text + "', " & _
+                                             " @VALP         = '" & Common.FormatApostropheForSQL(cmbVALP.Text) + "', " & _
                                              " @SUMP         = " & Common.FormatSumForSQL(tbSUMP.Text.Trim) + "," & _
-                                             " @VALK         = " & IIf(Len(Trim(cmbVALK.Text)) = 0, "NULL", "'" & Trim(cmbVALK.Text) & "'") & ", " & _
+                                             " @VALK         = " & IIf(Len(Trim(cmbVALK.Text)) = 0, "NULL", "'" & Common.FormatApostropheForSQL(Trim(cmbVALK.Text)) & "'") & ", " & _
                                              " @SUMK         = " & Common.FormatSumForSQL(tbSUMK.Text.Trim) + "," & _
-                                             " @KODS         = '" & Trim(cmbCountry.Text) & "'," & _
+                                             " @KODS         = '" & Common.FormatApostropheForSQL(Trim(cmbCountry.Text)) & "'," & _
                                              " @D_REFER      = " & Common.FormatDateForSQL(tbD_REFER.Text.Trim) + ", " & _
                                              " @PRIM         = " & IIf(Len(Trim(tbPRIM.Text)) = 0, "NULL", "'" & Common.FormatApostropheForSQL(Trim(tbPRIM.Text)) & "'") & ", " & _
                                              " @TYPE         = " & pTYPE & " , " & _
                                              " @TYPE_99010   = " & pTYPE_99010 & " , " & _
-                                             " @KODS_IN_BANK = " & IIf(cmbKODS_IN_BANK.Enabled = False Or Len(cmbKODS_IN_BANK.Text.Trim) = 0, "NULL", "'" & cmbKODS_IN_BANK.Text.Trim & "'") & ", " & _
+                                             " @KODS_IN_BANK = " & IIf(cmbKODS_IN_BANK.Enabled = False Or Len(cmbKODS_IN_BANK.Text.Trim) = 0, "NULL", "'" & Common.FormatApostropheForSQL(cmbKODS_IN_BANK.Text.Trim) & "'") & ", " & _
                                              " @D_OZHID      = " & IIf(tbD_OZHID.Text.Trim.Length = 0, "NULL", Common.FormatDateForSQL(tbD_OZHID.Text.Trim)) & ", " & _
                                              " @PRIZ_138     = " & "'" & cmbPRIZ_138.SelectedIndex.ToString & "', " & _
                                              " @KOR          = " & IIf(chkKOR.Checked = True, "'*'", "NULL") & ", " & _
@@ -57,14 +57,14 @@ Partial Public Class FrmOplata_VBKD
                                              " @REGNB_KOR    = " & "'" & Common.gBankRegNumber & "'" + ", " & _
                                              " @PRIZ_FIX     = " & IIf(chkPRIZ_FIX.Checked = True, "'*'", "NULL") & ", " & _
                                              " @UID		    = " & BCCAS.Current.User.UID.ToString & "," & _
-                                             " @N_KOR        = " & IIf(tbN_KOR.Text.Trim.Length = 0, "NULL", tbN_KOR.Text.Trim) & ", " & _
+                                             " @N_KOR        = " & IIf(tbN_KOR.Text.Trim.Length = 0, "NULL", "'" & Common.FormatApostropheForSQL(tbN_KOR.Text.Trim) & "'") & ", " & _
                                              " @D_AVANS      = " & IIf(tbD_AVANS.Text.Trim.Length = 0, "NULL", Common.FormatDateForSQL(tbD_AVANS.Text.Trim)) & ", " & _
-                                             " @KOD_VAL      = " & IIf(cmbKOD_VAL.Text.Trim.Length = 0, "NULL", "'" & cmbKOD_VAL.Text.Trim & "'") & ", " & _
+                                             " @KOD_VAL      = " & IIf(cmbKOD_VAL.Text.Trim.Length = 0, "NULL", "'" & Common.FormatApostropheForSQL(cmbKOD_VAL.Text.Trim) & "'") & ", " & _
                                              " @PR_PRED_DOC  = " & If(cmbPR_PRED_DOC.Text.Length > 0, cmbPR_PRED_DOC.Text.Substring(0, 1), "NULL") & ", " & _
                                              " @PRIM_BANK    = " & IIf(tbPRIM_BANK.Text.Trim.Length = 0, "NULL", "'" & Common.FormatApostropheForSQL(tbPRIM_BANK.Text.Trim) & "'") & ", " & _
                                              " @D_SPR_PRED   = " & IIf(tbD_SPR_PRED.Text.Trim.Length = 0, "NULL", Common.FormatDateForSQL(tbD_SPR_PRED.Text.Trim)) & ", " & _
-                                             " @PR_CASH      = " & If(cmbPR_CASH.Text.Length > 0, "'" & cmbPR_CASH.Text.Substring(0, 2) & "'", "NULL") & ", " & _
-                                             " @VID_USLUG    = " & If(cmbVID_USLUG.Text.Length > 0, "'" & cmbVID_USLUG.Text & "'", "NULL") & ", " & _
+                                             " @PR_CASH      = " & If(cmbPR_CASH.Text.Length > 0, "'" & Common.FormatApostropheForSQL(cmbPR_CASH.Text.Substring(0, 2)) & "'", "NULL") & ", " & _
+                                             " @VID_USLUG    = " & If(cmbVID_USLUG.Text.Length > 0, "'" & Common.FormatApostropheForSQL(cmbVID_USLUG.Text) & "'", "NULL") & ", " & _
                                              " @ZARUBEZH_SCHET_ID = " & If((Not cmbZARUBEZH_SCHET.Enabled) Or (If(cmbZARUBEZH_SCHET.SelectedValue, -1) = -1), "NULL", cmbZARUBEZH_SCHET.SelectedValue) & ", " & _
                                              " @THIRD_PARTY_ID    = " & If(If(cmbTHIRD_PARTY.SelectedValue, -1) = -1, "NULL", cmbTHIRD_PARTY.SelectedValue) & ", " & _
                                              " @OPL_VBK_ID   = 0, " & _
