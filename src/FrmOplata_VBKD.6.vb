@@ -89,7 +89,7 @@ Partial Public Class FrmOplata_VBKD
         Else
             Try
                 ' The text is converted to a number for the comparison. Text that is not a number
-                ' lands in the Catch and returns False with no message and no focus change.
+                ' lands in the Catch, which reports it, focuses the field and returns False.
                 If tbSUMP.Text <= 0 Then
                     Beep()
                     MsgBox("Некорректное значение суммы.", MsgBoxStyle.Exclamation, Text)
@@ -98,6 +98,10 @@ Partial Public Class FrmOplata_VBKD
                     Exit Function
                 End If
             Catch ex As Exception
+                Beep()
+                MsgBox("Некорректное значение суммы.", MsgBoxStyle.Exclamation, Text)
+                tabs.SelectedTab = tabMain
+                tbSUMP.Focus()
                 Exit Function
             End Try
         End If
@@ -129,6 +133,10 @@ Partial Public Class FrmOplata_VBKD
                     Exit Function
                 End If
             Catch ex As Exception
+                Beep()
+                MsgBox("Некорректное значение суммы.", MsgBoxStyle.Exclamation, Text)
+                tabs.SelectedTab = tabMain
+                tbSUMK.Focus()
                 Exit Function
             End Try
         End If
