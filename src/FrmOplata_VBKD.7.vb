@@ -5,8 +5,8 @@ Partial Public Class FrmOplata_VBKD
 
     ''' <summary>
     ''' sD_END is an output: it is empty when the procedure returns NULL, otherwise a dd.MM.yyyy
-    ''' string. The result starts True and is set False only for RC 10 or 100. Only RC 10 shows a
-    ''' message.
+    ''' string. The result starts True and is set False for RC 10 or 100, or when the call fails.
+    ''' Only RC 10 shows a message.
     ''' </summary>
     Private Function Check_DATE_D_END(ByRef sD_END As String, ByVal sDATE As String) As Boolean
         Dim ds As New DataSet()
@@ -66,6 +66,7 @@ Partial Public Class FrmOplata_VBKD
             End Select
 
         Catch ex As Exception
+            Check_DATE_D_END = False
             Common.MsgError("Ошибка при выполнении процедуры CHECK_D_OZHID_D_END." & ControlChars.NewLine & ex.ToString, Text)
         Finally
             Common.gConString.Close()
