@@ -74,7 +74,7 @@ Partial Public Class FrmOplata_VBKD
                 ' Character 20 of the contract number picks the message set: "5" for credits given
                 ' by residents, "6" for credits received. Substring(19, 1) needs at least 20
                 ' characters here.
-                If tbN_PS.Text.Trim.Substring(19, 1) = "5" Then
+                If tbN_PS.Text.Trim.Length >= 20 AndAlso tbN_PS.Text.Trim.Substring(19, 1) = "5" Then
 
                   Select Case KODOP
                     Case "40010", "40020", "40030", "40900", "99010_1", "99010_8"
@@ -104,7 +104,7 @@ Partial Public Class FrmOplata_VBKD
                 End If
 
 
-                If tbN_PS.Text.Trim.Substring(19, 1) = "6" Then
+                If tbN_PS.Text.Trim.Length >= 20 AndAlso tbN_PS.Text.Trim.Substring(19, 1) = "6" Then
                   Select Case KODOP
                     Case "41010", "41020", "41030", "41800", "99010_2", "99010_9"
 
@@ -328,7 +328,7 @@ Partial Public Class FrmOplata_VBKD
   End Sub
 
   Private Sub tbPRIM_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbPRIM.TextChanged
-    tbPRIM_Full.Text = VK.MakeOPLATA_PRIM_VBK(If(cmbPR_CASH.Text.Length > 0, cmbPR_CASH.Text.Substring(0, 2), ""), tbPRIM.Text.Trim)
+    tbPRIM_Full.Text = VK.MakeOPLATA_PRIM_VBK(If(cmbPR_CASH.Enabled And cmbPR_CASH.Text.Length > 0, cmbPR_CASH.Text.Substring(0, 2), ""), tbPRIM.Text.Trim)
   End Sub
 
   ''' <summary>
