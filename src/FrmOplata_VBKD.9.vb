@@ -176,6 +176,7 @@ Partial Public Class FrmOplata_VBKD
         FrmVidopOrVid_Uslug.Tag = ("List_VID_USLUG")
         ' Вызов формы справочника видов работ, услуг
         FrmVidopOrVid_Uslug.ShowDialog()
+        FrmVidopOrVid_Uslug.Dispose()
         ' The list changes only when the dialog has set a non-blank code.
         If (sKOD.Trim.Length > 0) Then
             cmbVID_USLUG.SelectedValue = sKOD
