@@ -81,6 +81,7 @@ Partial Public Class FrmPDD
             End Select
 
         Catch ex As Exception
+            Check_D_OZHID_D_END = False
             Common.MsgError("Ошибка при выполнении процедуры CHECK_D_OZHID_D_END." & vbCrLf & ex.ToString, Me.Text)
         Finally
             gConString.Close()
