@@ -473,6 +473,7 @@ Partial Public Class FrmPDD
             End If
             ' No certificate is preselected after filling, even when the list has rows.
             cmbNumberSpravki.SelectedIndex = -1
+            FillOK = True
         End If
         Return FillOK
     End Function
@@ -588,7 +589,7 @@ Partial Public Class FrmPDD
                                             chkPR_911.Checked, _
                                             chkPR_134.Checked, _
                                             If(tbPR_DU.Text.Length > 0, tbPR_DU.Text.Substring(0, 1), ""),
-                                            If(tbPR1_DU.Text.Length > 0, tbPR1_DU.Text.Substring(0, 2), ""),
+                                            If(tbPR1_DU.Text.Length > 0, tbPR1_DU.Text.Substring(0, Math.Min(2, tbPR1_DU.Text.Length)), ""),
                                             tbVEKSEL.Text, chkPR_PROC_PLAT.Checked, chkPR_NEVOZVR.Checked,
                                             cmbVALK.Text,
                                             If(tbPR_265FZ.Text.Length > 1, tbPR_265FZ.Text.Substring(0, 2), ""),
