@@ -32,15 +32,16 @@ Partial Public Class FrmPDD
 
         result = BCCAS.Security.Sql.ExecuteQuery(cmd)
 
-        If result.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
+        If result.Status <> BCCAS.Security.ExecuteCommandStatus.Success _
+        OrElse result.DT.Rows.Count = 0 Then
             BCCAS.Message.Error("Ошибка чтения информации подтверждающего документа.", result.Error, _
                           Text)
             Exit Sub
         End If
 
         With result.DT
-            ' Expects the procedure to return at least one row; Rows(0) on an empty table throws
-            ' instead of showing the error message above.
+            ' The procedure returned at least one row; an empty result is reported by the error
+            ' message above.
             dr = .Rows(0)
 
             ' The stored value is used directly as a list index, so it must be a non-NULL number
