@@ -314,9 +314,10 @@ Partial Public Class FrmPDD
                FLAG_138_6_5_7 = True Or
                FLAG_138_9_7 = True Or
                FLAG_138_9_8 = True Then
-                Dim FrmResult As New FrmListViolations_SPR_CONFIRM
-                FrmResult.NameFormFrom = Me.Name
-                CheckSPR_CONFIRMViolations = FrmResult.ShowDialog
+                Using FrmResult As New FrmListViolations_SPR_CONFIRM
+                    FrmResult.NameFormFrom = Me.Name
+                    CheckSPR_CONFIRMViolations = FrmResult.ShowDialog
+                End Using
             End If
 
         Catch ex As Exception
