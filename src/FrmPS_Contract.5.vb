@@ -323,6 +323,10 @@ Partial Public Class FrmPS_Contract
                 Exit Sub
             End If
         Catch exc As Exception
+            Beep()
+            MsgBox("Некорректное значение суммы.", MsgBoxStyle.Exclamation, Me.Text)
+            TabPS_Contract.SelectedTab = TabRazreshenia
+            tbSUM_RAZR.Focus()
             Exit Sub
         End Try
 
