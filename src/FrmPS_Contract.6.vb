@@ -124,7 +124,7 @@ Partial Public Class FrmPS_Contract
         Dim RetCode As Integer
         Dim str_SQL As String
 
-        If gridRAZRESH.Item(gridRAZRESH.CurrentRowIndex, GetColNumberByName(tsgridRAZRESH, tsgridRAZRESHColumnsCount, "RAZR_ID")) <= 0 Then
+        If gridRAZRESH.CurrentRowIndex < 0 OrElse Val(Convert.ToString(gridRAZRESH.Item(gridRAZRESH.CurrentRowIndex, GetColNumberByName(tsgridRAZRESH, tsgridRAZRESHColumnsCount, "RAZR_ID")))) <= 0 Then
             MsgBox("Разрешение не выбрано.", MsgBoxStyle.Information, Me.Text)
             Exit Sub
         End If
