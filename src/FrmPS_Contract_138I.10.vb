@@ -446,7 +446,7 @@ Partial Public Class FrmPS_Contract_138I
         ' Zero means no contract is linked yet. The last argument is the contract type digit taken
         ' from the list, or -1 when nothing is selected.
         Dim frmDS As New FrmDogovorSelection(MDI.MDIForm.UK, _resident_id, _ps_id, IIf(_dog_id > 0, _dog_id, 0), IIf(_dog_npp > 0, _dog_npp, 0), _
-                                             If(Me.cmbKodContract.Text.Length > 0, CInt(Me.cmbKodContract.Text.Substring(0, 1)), -1))
+                                             If(Me.cmbKodContract.Text.Length > 0 AndAlso Me.cmbKodContract.Text.Substring(0, 1) Like "[0-9]", CInt(Me.cmbKodContract.Text.Substring(0, 1)), -1))
         Dim dogInfo As DataGridViewRow
 
         frmDS.ShowDialog()
