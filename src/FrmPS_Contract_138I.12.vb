@@ -841,7 +841,7 @@ Partial Public Class FrmPS_Contract_138I
     End Sub
 
     Private Sub tbD_PRED_PROJECT_DOG_GotFocus(sender As Object, e As EventArgs) Handles tbD_PRED_PROJECT_DOG.GotFocus
-        Me.tbD_PRED_SIGNED_DOG.SelectionLength = 0
+        Me.tbD_PRED_PROJECT_DOG.SelectionLength = 0
     End Sub
 
 End Class
