@@ -29,7 +29,8 @@ Partial Public Class FrmPS_Contract_138I
             Dim LS_O_CLOSE As String = ""
 
             If GridPerevod.Rows.Count > 1 Then 'Есть перевод 
-                LDt_D_OFORM_PEREVOD = CType(GridPerevod.Rows.Cast(Of DataGridViewRow).First(Function(r) Not String.IsNullOrWhiteSpace(r.Cells("PR_PS").Value.ToString)).Cells("D_OFORM_PEREVOD").FormattedValue, String)
+                Dim LRow_Perevod As DataGridViewRow = GridPerevod.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(r) Not String.IsNullOrWhiteSpace(Convert.ToString(r.Cells("PR_PS").Value)))
+                If LRow_Perevod IsNot Nothing Then LDt_D_OFORM_PEREVOD = CType(LRow_Perevod.Cells("D_OFORM_PEREVOD").FormattedValue, String)
                 LDt_D_CLOSE = GridPerevod("D_CLOSE", GridPerevod.Rows.Count - 2).FormattedValue.ToString.Trim
                 LS_O_CLOSE = GridPerevod("O_CLOSE", GridPerevod.Rows.Count - 2).FormattedValue.ToString.Trim
             End If
@@ -107,9 +108,10 @@ Partial Public Class FrmPS_Contract_138I
             End If
 
             If FLAG_138_6_12_1 Or FLAG_138_6_12_4 Or FLAG_138_14_2 Then
-                Dim frm As New FrmListViolations_PS    'Список нарушений
-                frm.NameFormFrom = Me.Name
-                method_result = frm.ShowDialog()
+                Using frm As New FrmListViolations_PS    'Список нарушений
+                    frm.NameFormFrom = Me.Name
+                    method_result = frm.ShowDialog()
+                End Using
             End If
 
         Catch ex As Exception
