@@ -39,11 +39,11 @@ Partial Public Class FrmPS_Contract_138I
             End If
 
 
-            strD_CLOSE = GridPerevod.Rows.Cast(Of DataGridViewRow).First(Function(row As DataGridViewRow) row.Cells("D_CLOSE").FormattedValue).Cells("D_CLOSE").FormattedValue
+            strD_CLOSE = If(GridPerevod.Rows.Cast(Of DataGridViewRow).Select(Function(row As DataGridViewRow) Convert.ToString(row.Cells("D_CLOSE").FormattedValue)).FirstOrDefault(Function(v As String) v.Trim.Length > 0), String.Empty)
 
-            strO_CLOSE = GridPerevod.Rows.Cast(Of DataGridViewRow).First(Function(row As DataGridViewRow) row.Cells("O_CLOSE").FormattedValue).Cells("O_CLOSE").FormattedValue
+            strO_CLOSE = If(GridPerevod.Rows.Cast(Of DataGridViewRow).Select(Function(row As DataGridViewRow) Convert.ToString(row.Cells("O_CLOSE").FormattedValue)).FirstOrDefault(Function(v As String) v.Trim.Length > 0), String.Empty)
 
-            strD_OFORM_PEREVOD = GridPerevod.Rows.Cast(Of DataGridViewRow).First(Function(row As DataGridViewRow) row.Cells("D_OFORM_PEREVOD").FormattedValue).Cells("D_OFORM_PEREVOD").FormattedValue
+            strD_OFORM_PEREVOD = If(GridPerevod.Rows.Cast(Of DataGridViewRow).Select(Function(row As DataGridViewRow) Convert.ToString(row.Cells("D_OFORM_PEREVOD").FormattedValue)).FirstOrDefault(Function(v As String) v.Trim.Length > 0), String.Empty)
 
             Dim str As String = _
             "EXECUTE PS_INSERT " & _
