@@ -47,9 +47,9 @@ Partial Public Class FrmPS_Contract_138I
             End If
 
             'PS_UPDATE
-            Dim strDatePeCLOSE As String = CType(GridPerevod.Rows.Cast(Of DataGridViewRow).First(Function(row) CStr(row.Cells("D_CLOSE").FormattedValue) <> ""), DataGridViewRow).Cells("D_CLOSE").FormattedValue
-            Dim NumPeCLOSE As String = CType(GridPerevod.Rows.Cast(Of DataGridViewRow).First(Function(row) CStr(row.Cells("O_CLOSE").FormattedValue) <> ""), DataGridViewRow).Cells("O_CLOSE").FormattedValue
-            Dim DatePeOFORM As String = CType(GridPerevod.Rows.Cast(Of DataGridViewRow).First(Function(row) CStr(row.Cells("D_OFORM_PEREVOD").FormattedValue) <> ""), DataGridViewRow).Cells("D_OFORM_PEREVOD").FormattedValue
+            Dim strDatePeCLOSE As String = If(GridPerevod.Rows.Cast(Of DataGridViewRow).Select(Function(row) CStr(row.Cells("D_CLOSE").FormattedValue)).FirstOrDefault(Function(s) s <> ""), "")
+            Dim NumPeCLOSE As String = If(GridPerevod.Rows.Cast(Of DataGridViewRow).Select(Function(row) CStr(row.Cells("O_CLOSE").FormattedValue)).FirstOrDefault(Function(s) s <> ""), "")
+            Dim DatePeOFORM As String = If(GridPerevod.Rows.Cast(Of DataGridViewRow).Select(Function(row) CStr(row.Cells("D_OFORM_PEREVOD").FormattedValue)).FirstOrDefault(Function(s) s <> ""), "")
 
             DataAdapter = New SqlClient.SqlDataAdapter("EXECUTE PS_UPDATE @BANK_ID        = " & BCCAS.Current.Bank.ID.ToString _
                         & ", @RESIDENT_ID    = " & _resident_id.ToString _

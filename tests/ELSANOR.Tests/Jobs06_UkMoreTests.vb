@@ -106,6 +106,30 @@ Public Class Jobs06_UkMoreTests
         End Using
     End Sub
 
+    ''' <summary>A passport of 138-И not closed (no closing date or ground on the card's transfer tab): its note changed and saved.</summary>
+    <Fact>
+    Public Sub EditDealPassport138I_NotClosed_SavesTheCardsChange() ' 6.4
+        Using jobs As New DocumentJobs(db)
+            Dim a = OldFormPassport(jobs)
+            ' Its transfer tab as a passport of 138-И keeps it: the own bank's row (PR_PS "*", as the 138-И card writes it,
+            ' FrmPS_Contract_138I.3.vb:164) in place of the 181-И registration record, not closed.
+            For Each r As DataRow In jobs.Rows("PS_PEREVOD_SELECT", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a).Rows
+                jobs.Rows("PS_PEREVOD_DELETE", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a, "@PEREVOD_ID", r("PEREVOD_ID"))
+            Next
+            jobs.Insert("PS_PEREVOD_INSERT", "@PEREVOD_ID", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a, "@PR_PS", "*", "@REGNB", Common.gBankRegNumber)
+            Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+
+            jobs.Driving(Of FrmPS_Contract_138I)(Sub() frm.Edit(),
+                Sub(card) OnCard(card, Sub()
+                                           Field(card, "tbPRIM").Text = "изменено"
+                                           DocumentJobs.Handler(card, "cmbSave_Click", card, EventArgs.Empty)
+                                       End Sub), DialogResult.Yes)
+
+            Assert.True(jobs.Messages.LastOrDefault() = "Паспорт сделки изменён.", String.Join(" | ", jobs.Messages))
+            Assert.Equal("изменено", CStr(jobs.Rows("UK_SELECT", "@PS_ID", a).Rows(0)("PRIM")))
+        End Using
+    End Sub
+
     ''' <summary>A re-registration added on the card's tab «Сведения о внесении изменений», the card saved, then its note changed and saved again.</summary>
     <Fact>
     Public Sub ReRegisterUK_ThenSaveTheCardTwice_StoresBoth() ' 6.4
