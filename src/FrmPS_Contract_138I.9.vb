@@ -19,7 +19,7 @@ Partial Public Class FrmPS_Contract_138I
         ' assignment returns True.
         Check = False
         ' A contract kind whose text begins with "<" counts as not selected.
-        If cmbKodContract.Text.Substring(0, 1) = "<" Then
+        If cmbKodContract.Text.Length = 0 OrElse cmbKodContract.Text.Substring(0, 1) = "<" Then
             cmbKodContract.Focus()
             MsgBox("Укажите код вида контракта.", MsgBoxStyle.Exclamation, Text)
         ElseIf CheckResidentRekv() Then
@@ -254,8 +254,8 @@ Partial Public Class FrmPS_Contract_138I
                         End If
                     Next
                     ' Takes D_CLOSE from the first row whose PR_PS value is not blank.
-                    Dim firstCloseDate = CStr(GridPerevod.Rows.Cast(Of DataGridViewRow)().
-                                                First(Function(r) Not String.IsNullOrWhiteSpace(r.Cells("PR_PS").Value.ToString())).Cells("D_CLOSE").FormattedValue)
+                    Dim firstCloseDate = Convert.ToString(GridPerevod.Rows.Cast(Of DataGridViewRow)().
+                                                Where(Function(r) Not String.IsNullOrWhiteSpace(Convert.ToString(r.Cells("PR_PS").Value))).Select(Function(r) r.Cells("D_CLOSE").FormattedValue).FirstOrDefault())
                     ' Because of AndAlso, VK.PS_CHECK_EXIST_PD_9_1_2 is queried only for an
                     ' existing record whose close date is before 22.07.2017. The result is a
                     ' warning the user can continue past.
@@ -302,8 +302,8 @@ Partial Public Class FrmPS_Contract_138I
                             tbSUM_RAZR.Focus() : Exit Function
                         Else
                             Try
-                                ' If CDbl cannot parse the sum, the Catch ends the check with
-                                ' False and shows no message or focus change.
+                                ' If CDbl cannot parse the sum, the Catch reports it in the same
+                                ' way and ends the check with False.
                                 If CDbl(tbSUM_RAZR.Text) <= 0 Then
                                     Beep()
                                     MsgBox("Некорректное значение суммы разрешения.", MsgBoxStyle.Exclamation, Text)
@@ -311,7 +311,10 @@ Partial Public Class FrmPS_Contract_138I
                                     tbSUM_RAZR.Focus() : Exit Function
                                 End If
                             Catch ex As Exception
-                                Exit Function
+                                Beep()
+                                MsgBox("Некорректное значение суммы разрешения.", MsgBoxStyle.Exclamation, Text)
+                                TabPS_Contract.SelectedTab = TabVBK
+                                tbSUM_RAZR.Focus() : Exit Function
                             End Try
                         End If
                         If tbDEND.Text.Trim.Length = 0 Then
