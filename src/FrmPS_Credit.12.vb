@@ -167,12 +167,16 @@ Partial Public Class FrmPS_Credit
             Try
                 ' A negative principal debt is cleared rather than rejected. If the as-of date is
                 ' filled, the check below then reports the amount as missing. Text that CDbl
-                ' cannot convert makes the function return False with no message.
+                ' cannot convert shows a message and focuses the amount field.
                 dblF2_R62_G2 = CDbl(tbF2_R62_G2.Text)
                 If dblF2_R62_G2 < 0 Then
                     tbF2_R62_G2.Text = ""
                 End If
             Catch ex As Exception
+                Beep()
+                MsgBox("Некорректное значение суммы.", MsgBoxStyle.Exclamation, Text)
+                TabPS_Credit.SelectedTab = TabZadolgnost
+                tbF2_R62_G2.Focus()
                 Exit Function
             End Try
         End If
