@@ -74,8 +74,8 @@ Partial Public Class FrmPS_Credit
 						 ", @F2_R62_G1      = " & IIf(cmbF2_R62_G1.Text.Trim.Length > 0 And tbF2_R62_G2.Text.Trim.Length > 0, "'" & FormatApostropheForSQL(Trim(cmbF2_R62_G1.Text)) & "'", "NULL") & _
 						 ", @F2_R62_G2      = " & IIf(cmbF2_R62_G1.Text.Trim.Length > 0 And tbF2_R62_G2.Text.Trim.Length > 0, FormatSumForSQL(tbF2_R62_G2.Text.Trim), "NULL") & _
 						 ", @F2_R62_G3_DATE = " & IIf(tbF2_R62_G3_DATE.Text.Trim.Length = 0, "NULL", FormatDateForSQL(tbF2_R62_G3_DATE.Text.Trim)).ToString & _
-						 ",  @F2_R63_USL     = NULL," & _
-						 " @F2_R64_USL     = NULL," & _
+						 ",  @F2_R63_USL     = " & IIf(Len(Trim(tbF2_R63_USL.Text)) = 0, "NULL", "'" & FormatApostropheForSQL(Trim(tbF2_R63_USL.Text)) & "'") & _
+						 ", @F2_R64_USL     = " & IIf(Len(Trim(tbF2_R64_USL.Text)) = 0, "NULL", "'" & FormatApostropheForSQL(Trim(tbF2_R64_USL.Text)) & "'") & "," & _
 						 " @F2_R65_MFK	 = " & IIf(chkF2_R65_MFK.Checked = False, "NULL", "'X'") & _
 						 ", @F2_R65_EBRR	 = " & IIf(chkF2_R65_EBRR.Checked = False, "NULL", "'X'") & _
 						 ", @F2_R65_MB  	 = " & IIf(chkF2_R65_MB.Checked = False, "NULL", "'X'") & _
