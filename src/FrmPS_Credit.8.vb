@@ -156,7 +156,11 @@ Partial Public Class FrmPS_Credit
 
                 End If
             Catch ex As Exception
-                ' Text that CDbl cannot convert ends the check as failed, with no message shown.
+                ' Text that CDbl cannot convert ends the check as failed, with a message shown.
+                Beep()
+                MsgBox("Некорректное значение суммы.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, Me.Text)
+                TabPS_Credit.SelectedTab = TabGRAF_VOZVRAT
+                tbSUM_VOZV.Focus()
                 Exit Function
             End Try
             If Len(Trim(tbD_VOZV.Text)) = 0 Then
@@ -193,6 +197,10 @@ Partial Public Class FrmPS_Credit
 
                 End If
             Catch ex As Exception
+                Beep()
+                MsgBox("Некорректное значение суммы.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, Me.Text)
+                TabPS_Credit.SelectedTab = TabGRAF_VOZVRAT
+                tbSUM_PROC.Focus()
                 Exit Function
             End Try
             If Len(Trim(tbD_PROC.Text)) = 0 Then
