@@ -249,6 +249,10 @@ Partial Public Class FrmPS_Credit_138I
                     Exit Function
                 End If
             Catch ex As Exception
+                Beep()
+                MsgBox("Некорректное значение суммы платежа (в погашение основного долга).", MsgBoxStyle.Exclamation, Text)
+                TabPS_Credit.SelectedTab = TabGRAF_VOZVRAT
+                tbSUM_VOZV.Focus()
                 Exit Function
             End Try
 
@@ -279,6 +283,10 @@ Partial Public Class FrmPS_Credit_138I
                     Exit Function
                 End If
             Catch ex As Exception
+                Beep()
+                MsgBox("Некорректное значение суммы (в счёт процентных платежей).", MsgBoxStyle.Exclamation, Text)
+                TabPS_Credit.SelectedTab = TabGRAF_VOZVRAT
+                tbSUM_PROC.Focus()
                 Exit Function
             End Try
 

@@ -20,17 +20,16 @@ Public Class Jobs06_UkMoreTests
     ''' <summary>
     ''' A deal passport of 138-И as the user makes one: a contract registered before 01.03.2018 entered in the UK card from
     ''' the UK list's «Добавить» (a number of March 2013 not yet taken and the dates of 01.03.2013 typed), then brought back from the 181-И
-    ''' form by the list's «Приведение ПС к форме Инструкции № 181-И» («отменить приведение»); returns its PS_ID.
+    ''' form by the list's «Приведение ПС к форме Инструкции № 181-И» («отменить приведение»); returns its PS_ID. With credit: of a credit agreement.
     ''' </summary>
-    Friend Shared Function OldFormPassport(jobs As DocumentJobs) As Integer
+    Friend Shared Function OldFormPassport(jobs As DocumentJobs, Optional credit As Boolean = False) As Integer
         jobs.Rows("RESIDENTS_UPDATE", "@RESIDENT_ID", jobs.ResidentID, "@TYPE", "U", "@DGR", New Date(2010, 1, 15), "@OGRN", "1027700000001", "@INN", "7700000001", "@KPP", "770001001")
-        jobs.AddContract("К-1")
+        jobs.AddContract(If(credit, "КД-1", "К-1"), credit)
         Dim number = "1303" & (jobs.Rows("UK_SELECT").Rows.Cast(Of DataRow).Select(Function(r) r("N_PS").ToString()).Where(Function(n) n.StartsWith("1303")).
                                    Select(Function(n) CInt(n.Substring(4, 4))).DefaultIfEmpty(0).Max() + 1).ToString("0000")
         Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
-        jobs.Driving(Of FrmUK_Contract)(Sub() frm.Add(True),
-            Sub(card) OnCard(card, Sub()
-                                       Pick(card, "cmbContractCode", "1")
+        Dim fill = Sub(card As Form) OnCard(card, Sub()
+                                       Pick(card, "cmbContractCode", If(credit, "5", "1"))
                                        Field(card, "tbN_UK").Text = number
                                        Field(card, "tbD_UK").Text = "01.03.2013"
                                        Pick(card, "cmbPR_RES", "1")
@@ -40,7 +39,8 @@ Public Class Jobs06_UkMoreTests
                                        WhenOpen(Of FrmDogovorSelection)(Sub(f) DocumentJobs.Handler(f, "btnSelect_Click", f, EventArgs.Empty))
                                        DocumentJobs.Handler(card, "btnDogovorSelect_Click", card, EventArgs.Empty)
                                        DocumentJobs.Handler(card, "btnSave_Click", card, EventArgs.Empty)
-                                   End Sub), DialogResult.Yes)
+                                   End Sub)
+        If credit Then jobs.Driving(Of FrmUK_Credit)(Sub() frm.Add(False), fill, DialogResult.Yes) Else jobs.Driving(Of FrmUK_Contract)(Sub() frm.Add(True), fill, DialogResult.Yes)
         Assert.True(jobs.Messages.Any(Function(m) m.StartsWith("Информация о постановке на учёт")), String.Join(" | ", jobs.Messages))
         Dim a = CInt(jobs.Rows("UK_SELECT", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single(Function(r) CStr(r("N_PS")).StartsWith(number & "/"))("PS_ID"))
         frm.Table.CurrentCell = frm.Table.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PS_ID").Value) = a).Cells("PS_ID")
@@ -79,6 +79,32 @@ Public Class Jobs06_UkMoreTests
                 Field(card, "tbPRIM").Text = "изменено"
                 OnCard(card, Sub() DocumentJobs.Handler(card, "btnSave_Click", card, EventArgs.Empty))
             End Sub, DialogResult.Yes)
+    End Sub
+
+    ''' <summary>
+    ''' A 138-И credit passport (OldFormPassport of a credit agreement) opened from the UK list: on its tab 9.2 the user
+    ''' types a principal repayment sum that is no number (a lone comma) and presses «Добавить»; the card says why and adds nothing.
+    ''' </summary>
+    <Fact>
+    Public Sub EditCreditPassport138I_ARepaymentSumThatIsNoNumber_IsRefusedWithAMessage() ' 6.4
+        Using jobs As New DocumentJobs(db)
+            Dim a = OldFormPassport(jobs, credit:=True)
+            Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+
+            jobs.Driving(Of FrmPS_Credit_138I)(Sub() frm.Edit(),
+                Sub(card) OnCard(card, Sub()
+                                           WhenOpen(Of FrmDogovorSelection)(Sub(f) DocumentJobs.Handler(f, "btnSelect_Click", f, EventArgs.Empty))
+                                           DocumentJobs.Handler(card, "btnFindDogovor_Click", card, EventArgs.Empty)
+                                           CType(Field(card, "TabPS_Credit"), TabControl).SelectedTab = CType(Field(card, "TabGRAF_VOZVRAT"), TabPage)
+                                           CType(Field(card, "cmbVALK_VOZV"), ComboBox).SelectedIndex = 0
+                                           Field(card, "tbD_VOZV").Text = "01.06.2013"
+                                           Field(card, "tbSUM_VOZV").Text = ","
+                                           DocumentJobs.Handler(card, "btnAddVozv_Click", card, EventArgs.Empty)
+                                       End Sub), DialogResult.No)
+
+            Assert.True(jobs.Messages.Contains("Некорректное значение суммы платежа (в погашение основного долга)."), String.Join(" | ", jobs.Messages))
+            Assert.Empty(jobs.Rows("GRAF_VOZV_SELECT", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a).Rows)
+        End Using
     End Sub
 
     <Fact>
