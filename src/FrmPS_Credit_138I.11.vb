@@ -221,7 +221,7 @@ Partial Public Class FrmPS_Credit_138I
                     Dim Val As Double
                     Try
                         ' CDbl parses the untrimmed text with the current culture. Text that fails
-                        ' to parse returns False without any message.
+                        ' to parse shows the error and returns False.
                         Val = CDbl(tbSUMPZaim.Text)
                         ' Zero and negative values are rejected. For example, "0" or "-5" shows
                         ' the error, while "0,5" passes under a comma-decimal culture.
@@ -232,6 +232,9 @@ Partial Public Class FrmPS_Credit_138I
                             Exit Function
                         End If
                     Catch ex As Exception
+                        Beep()
+                        MsgBox("Некорректное значение предоставляемой суммы.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, Me.Text)
+                        tbSUMPZaim.Focus()
                         Exit Function
                     End Try
                 End If
@@ -246,6 +249,9 @@ Partial Public Class FrmPS_Credit_138I
                             Exit Function
                         End If
                     Catch ex As Exception
+                        Beep()
+                        MsgBox("Некорректное значение доли в общей сумме кредита (займа).", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, Me.Text)
+                        tbSUM_PROCZaim.Focus()
                         Exit Function
                     End Try
                 End If
