@@ -194,6 +194,11 @@ Partial Public Class FrmPS_Credit_138I
                         tbF2_R62_G2.Text = ""
                     End If
                 Catch ex As Exception
+                    Beep()
+                    MsgBox("Некорректное значение суммы.", MsgBoxStyle.Exclamation, Me.Text)
+                    TabPS_Credit.SelectedTab = TabZadolgnost
+
+                    tbF2_R62_G2.Focus()
                     Exit Function
                 End Try
             End If
