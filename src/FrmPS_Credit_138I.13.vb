@@ -471,6 +471,7 @@ Partial Public Class FrmPS_Credit_138I
         FrmPS_MOD.D_PS = tbD_PS.Text.Trim
 
         FPS_MOD.ShowDialog()
+        FPS_MOD.Dispose()
 
         ' после закрытия формы читаем последнюю запись о переводе 
         Read_Last_Pereof_PS()
@@ -484,7 +485,7 @@ Partial Public Class FrmPS_Credit_138I
         Dim objFrmDogovor As New FrmDogovorSelection(MDI.MDIForm.UK, _resident_id, _ps_id,
                                                      CInt(IIf(_dog_id > 0, _dog_id, 0)),
                                                      CInt(IIf(_dog_npp > 0, _dog_npp, 0)),
-                                                     If(cmbKodContract.Text.Length > 0, CInt(cmbKodContract.Text.Substring(0, 1)), -2))
+                                                     If(cmbKodContract.Text.Length > 0 AndAlso Char.IsDigit(cmbKodContract.Text(0)), CInt(cmbKodContract.Text.Substring(0, 1)), -2))
 
         objFrmDogovor.ShowDialog()
         ' Если выбранный договор отличается от договора в форме динамической таблицы
@@ -508,6 +509,7 @@ Partial Public Class FrmPS_Credit_138I
 
         End If
 
+        objFrmDogovor.Dispose()
     End Sub
 
     Private Sub Read_DOGOVOR(Optional ByVal PR_LOAD As Boolean = False)
