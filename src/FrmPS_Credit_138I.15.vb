@@ -209,7 +209,7 @@ Partial Public Class FrmPS_Credit_138I
         Dim Row As New Dictionary(Of String, Object)
         ' Stored as "xxxx/yyyy". Filling the fields back reads characters 0-3 and 5-8, so the
         ' slash must stay at position 4.
-        Row.Add("REGNB", mtbREGNB1.Text & "/" & tbREGNB2.Text)
+        Row.Add("REGNB", mtbREGNB1.Text.Trim & "/" & tbREGNB2.Text.Trim)
         ' Empty dates and basis go to the row as DBNull rather than empty text.
         If tbD_OFORM_PEREVOD.Text.Trim.Length = 0 Then
             Row.Add("D_OFORM_PEREVOD", DBNull.Value)
@@ -571,9 +571,9 @@ Partial Public Class FrmPS_Credit_138I
         If e.KeyChar = vbCr Then e.Handled = True
     End Sub
     Private Sub cmbVID_USLUG_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbVID_USLUG.LostFocus
-        If Len(cmbVID_USLUG.Text.Trim) <> 0 Then
+        If Len(cmbVID_USLUG.Text.Trim) <> 0 AndAlso cmbVID_USLUG.FindStringExact(cmbVID_USLUG.Text.Trim) >= 0 Then
             ' Snaps the text to the list entry that matches exactly, ignoring case. With no match
-            ' the selection becomes -1.
+            ' the text is left as typed.
             cmbVID_USLUG.SelectedIndex = cmbVID_USLUG.FindStringExact(cmbVID_USLUG.Text.Trim)
         End If
     End Sub
