@@ -128,11 +128,13 @@ Partial Public Class FrmPS_Credit_138I
   End Sub
 
   Private Sub btnTransh_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles btnTransh.KeyDown
-    ' Enter opens the tranche form without blocking this form. It passes the same arguments as the
-    ' Click handler, which opens the form modally.
+    ' Enter opens the tranche form modally, with the same arguments as the Click handler.
     If e.KeyValue = Keys.Enter Then
-      Dim FrmTransh_i As New FrmTRANSH(_resident_id, _ps_id, PrReadOnly, True)
-      FrmTransh_i.Show()
+      e.Handled = True
+      e.SuppressKeyPress = True
+      Using FrmTransh_i As New FrmTRANSH(_resident_id, _ps_id, PrReadOnly, True)
+        FrmTransh_i.ShowDialog()
+      End Using
     End If
   End Sub
 
@@ -325,9 +327,10 @@ Partial Public Class FrmPS_Credit_138I
 #Region "Button"
 
   Private Sub btnTransh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTransh.Click
-    Dim FrmTransh_i As New FrmTRANSH(_resident_id, _ps_id, PrReadOnly, True)
-    ' Modal: this form stays blocked until the tranche form closes.
-    FrmTransh_i.ShowDialog()
+    Using FrmTransh_i As New FrmTRANSH(_resident_id, _ps_id, PrReadOnly, True)
+      ' Modal: this form stays blocked until the tranche form closes.
+      FrmTransh_i.ShowDialog()
+    End Using
   End Sub
 
 #End Region
