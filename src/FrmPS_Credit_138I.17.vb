@@ -315,12 +315,13 @@ Partial Public Class FrmPS_Credit_138I
     End Sub
 
     Private Sub btnFillNAMEB_OFORM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFillNAMEB_OFORM.Click
-        Dim F As New FrmBankSelectName()
-        If F.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            ' The bank name is copied only when the dialog returns OK. Cancel leaves the box
-            ' unchanged.
-            tbNAMEB_OFORM.Text = F.NameBank
-        End If
+        Using F As New FrmBankSelectName()
+            If F.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                ' The bank name is copied only when the dialog returns OK. Cancel leaves the box
+                ' unchanged.
+                tbNAMEB_OFORM.Text = F.NameBank
+            End If
+        End Using
     End Sub
 
     Private Sub btnUpPerevod_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpPerevod.Click
