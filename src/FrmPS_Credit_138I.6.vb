@@ -174,11 +174,11 @@ Partial Public Class FrmPS_Credit_138I
             Dim D_CLOSE = ""
             Dim O_CLOSE = ""
             If GridPerevod.Rows.Count > 1 Then
-                D_OFORM_PEREVOD = GridPerevod.Rows.
+                D_OFORM_PEREVOD = If(GridPerevod.Rows.
                     Cast(Of DataGridViewRow).
-                    Where(Function(r) Not String.IsNullOrWhiteSpace(r.Cells("PR_PS").Value.ToString())).
-                    First.
-                    Cells("D_OFORM_PEREVOD").FormattedValue
+                    Where(Function(r) Not String.IsNullOrWhiteSpace(Convert.ToString(r.Cells("PR_PS").Value))).
+                    Select(Function(r) Convert.ToString(r.Cells("D_OFORM_PEREVOD").FormattedValue)).
+                    FirstOrDefault, "")
                 D_CLOSE = GridPerevod.Item("D_CLOSE", GridPerevod.Rows.Count - 2).FormattedValue.ToString.Trim
                 O_CLOSE = GridPerevod.Item("O_CLOSE", GridPerevod.Rows.Count - 2).FormattedValue.ToString.Trim
             End If
