@@ -30,11 +30,11 @@ Partial Public Class FrmPS_Credit_138I
             End If
             Try
                 Dim m_D_CLOSE_PASPORT As String
-                m_D_CLOSE_PASPORT = CType(GridPerevod.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("D_CLOSE").FormattedValue).Cells("D_CLOSE").FormattedValue, String)
+                m_D_CLOSE_PASPORT = If(GridPerevod.Rows.Cast(Of DataGridViewRow).Select(Function(r) Convert.ToString(r.Cells("D_CLOSE").FormattedValue)).FirstOrDefault(Function(v) Not String.IsNullOrEmpty(v)), "")
                 Dim m_O_CLOSE_PASPORT As String
-                m_O_CLOSE_PASPORT = CType(GridPerevod.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("O_CLOSE").FormattedValue).Cells("O_CLOSE").FormattedValue, String)
+                m_O_CLOSE_PASPORT = If(GridPerevod.Rows.Cast(Of DataGridViewRow).Select(Function(r) Convert.ToString(r.Cells("O_CLOSE").FormattedValue)).FirstOrDefault(Function(v) Not String.IsNullOrEmpty(v)), "")
                 Dim m_D_OFORM_PASPORT As String
-                m_D_OFORM_PASPORT = CType(GridPerevod.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("D_OFORM_PEREVOD").FormattedValue).Cells("D_OFORM_PEREVOD").FormattedValue, String)
+                m_D_OFORM_PASPORT = If(GridPerevod.Rows.Cast(Of DataGridViewRow).Select(Function(r) Convert.ToString(r.Cells("D_OFORM_PEREVOD").FormattedValue)).FirstOrDefault(Function(v) Not String.IsNullOrEmpty(v)), "")
                 Dim cmdText As String = "EXECUTE PS_INSERT @BANK_ID        = " & BCCAS.Current.Bank.ID.ToString & ", @RESIDENT_ID    = " & _resident_id.ToString &
                     ", @DOG_ID         = " & _dog_id.ToString & ", @DOG_NPP        = " & _dog_npp.ToString &
                     ", @N_PS           = '" & Common.FormatApostropheForSQL(tbN_PS.Text.Trim()) & "/" & Common.FormatApostropheForSQL(tbRegN1.Text.Trim) & "/" & Common.FormatApostropheForSQL(tbRegN2.Text.Trim) & "/" & Common.FormatApostropheForSQL(tbKodContract.Text.Trim()) & "/" & Common.FormatApostropheForSQL(cmbRezerv.Text.Trim()) & "', @D_PS           = " & IIf(tbD_PS.Text.Trim().Length = 0, "NULL", Common.FormatDateForSQL(tbD_PS.Text.Trim)).ToString &
