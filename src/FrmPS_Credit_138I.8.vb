@@ -303,6 +303,7 @@ Partial Public Class FrmPS_Credit_138I
 
                 Case Else
                     MsgBox("Необработанный код возврата : " + ret.ToString, MsgBoxStyle.Information, Me.Text)
+                    Exit Function
             End Select
             cmbKodContract.Focus()
             PS_EDIT = True
