@@ -334,8 +334,8 @@ Public Class FrmPS_MOD
     End Sub
 
     Private Sub Grid_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Grid.DoubleClick
-        ' Does nothing when there is no current row.
-        If Grid.CurrentRowIndex >= 0 Then
+        ' Does nothing when there is no current row or the form is read-only.
+        If Grid.CurrentRowIndex >= 0 AndAlso Not _prReadOnly Then
             If PR_PS_138_I Then '+-P_118_I[20190510]
                 Dim fEdit As New FrmPS_MODD_138I(Action.Edit, _resident_id, _ps_id)
                 fEdit.ShowDialog()
