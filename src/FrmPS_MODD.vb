@@ -255,7 +255,7 @@ Public Class FrmPS_MODD
             MsgBox("Отсутствует номер переоформления паспорта сделки.", MsgBoxStyle.Exclamation, Me.Text)
             tbN_PS_MOD.Focus()
             blnAllOK = False
-        ElseIf CInt(tbN_PS_MOD.Text.Trim) > 359 Then
+        ElseIf CInt(tbN_PS_MOD.Text.Trim) < 1 OrElse CInt(tbN_PS_MOD.Text.Trim) > 359 Then
             Beep()
             MsgBox("Допустимый диапазон номеров переоформления Паспорта сделки с 01 до 359." & ControlChars.CrLf & "Обратитесь к разработчикам за консультацией.", MsgBoxStyle.Exclamation, Me.Text)
             tbN_PS_MOD.Focus()

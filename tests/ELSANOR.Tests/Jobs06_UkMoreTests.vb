@@ -319,6 +319,15 @@ Public Class Jobs06_UkMoreTests
                 Sub(card) OnCard(card, Sub()
                                            WhenOpen(Of FrmPS_MOD)(
                                                Sub(list)
+                                                   ' A number outside 1-359 (0) is refused and nothing is saved.
+                                                   WhenOpen(Of FrmPS_MODD)(
+                                                       Sub(detail)
+                                                           Field(detail, "tbN_PS_MOD").Text = "0"
+                                                           Field(detail, "tbN_DOC_PEREOF").Text = "ДС-0"
+                                                           DocumentJobs.Handler(detail, "BtnAdd_Click", detail, EventArgs.Empty)
+                                                           detail.Close()
+                                                       End Sub)
+                                                   DocumentJobs.Handler(list, "BtnAdd_Click", list, EventArgs.Empty)
                                                    For Each doc In {"ДС-1", "ДС-2"}
                                                        WhenOpen(Of FrmPS_MODD)(
                                                            Sub(detail)
@@ -333,7 +342,8 @@ Public Class Jobs06_UkMoreTests
                                            DocumentJobs.Handler(card, "BtnPS_MOD_Click", card, EventArgs.Empty)
                                        End Sub))
 
-            Assert.Equal({"Информация добавлена.", "Информация добавлена."}, jobs.Messages)
+            Assert.True(jobs.Messages.Count = 3 AndAlso jobs.Messages(0).StartsWith("Допустимый диапазон номеров переоформления"), String.Join(" | ", jobs.Messages))
+            Assert.Equal({"Информация добавлена.", "Информация добавлена."}, jobs.Messages.Skip(1))
             Dim added = jobs.Rows("PS_MOD_SELECT", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a).Rows.Cast(Of DataRow)
             Assert.Equal({"1 ДС-1", "2 ДС-2"}, added.Select(Function(r) CStr(r("N_PS_MOD")).Trim() & " " & CStr(r("N_DOC_PEREOF"))).OrderBy(Function(x) x))
         End Using
