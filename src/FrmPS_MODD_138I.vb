@@ -736,6 +736,7 @@ Public Class FrmPS_MODD_138I
                 FrmViol.NameFormFrom = Name
                 'Сохранение выбора действий после выполнения процедуры PS_MOD_CHECK_VIOLATIONS.
                 returnValue = FrmViol.ShowDialog()
+                FrmViol.Dispose()
             End If
         Catch EX As Exception
             MsgError("Ошибка при выполнении процедуры PS_MOD_CHECK_VIOLATIONS." & vbCrLf & EX.ToString, Me.Text)
