@@ -293,7 +293,7 @@ Partial Class FrmPS_ZADOL
         '
         Me.btnFindPS.Anchor = System.Windows.Forms.AnchorStyles.None
         Me.btnFindPS.Image = My.Resources.Resources.img_Find_16x16
-        Me.btnFindPS.Location = New System.Drawing.Point(562, 31)
+        Me.btnFindPS.Location = New System.Drawing.Point(562, 15)
         Me.btnFindPS.Name = "btnFindPS"
         Me.btnFindPS.Size = New System.Drawing.Size(26, 23)
         Me.btnFindPS.TabIndex = 5
