@@ -358,6 +358,7 @@ Public Class FrmPerenosKl_to_Kl
                     ' The PS_ID comes from the parallel array by the same index. Text, the PS
                     ' number, is only used in messages and protocol lines.
                     iPS_ID = aChkListPS(ChkListPS.CheckedIndices.Item(IndexChkListPS))
+                    strMessage = ""
                     Dim cmd As SqlClient.SqlCommand
                     Try
                         ' Opened and closed per passport, so the connection is closed again before
@@ -651,6 +652,7 @@ Public Class FrmPerenosKl_to_Kl
                 For IndexChkListPS As Integer = 0 To ChkListPS.Items.Count - 1
                     Text = ChkListPS.Items.Item(IndexChkListPS)
                     iID = aChkListPS(IndexChkListPS)
+                    strMessage = ""
                     Dim cmd As SqlClient.SqlCommand
                     Try
                         Call gConString.Open()
