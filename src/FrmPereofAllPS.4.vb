@@ -334,6 +334,7 @@ Partial Public Class FrmPereofAllPS
 		If frmSel.ShowDialog = Windows.Forms.DialogResult.OK Then
 			tbNAMEB_OFORM.Text = frmSel.NameBank
 		End If
+		frmSel.Dispose()
 	End Sub
 
 	''' <summary>
@@ -395,6 +396,7 @@ Partial Public Class FrmPereofAllPS
 					Call FillGridPS("", "")
 				End If
 			End If
+			frmFiltr.Dispose()
 		End If
 	End Sub
 
