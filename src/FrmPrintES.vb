@@ -102,6 +102,7 @@ Public Class FrmPrintES
 
                 gridStamp.EditRow(gridStamp.CurrentRow.Index, row)
             End If
+            dlg.Dispose()
             ' The preview is rebuilt whether or not the line changed.
             Me.CreateStamp()
         End If
@@ -148,10 +149,12 @@ Public Class FrmPrintES
 
     ' Construct stamb bitmap
     Private Sub CreateStamp()
+        Dim oldImage As Image = picStamp.Image
         If (gridStamp.Rows.Count > 0) Then
             ' The colour is passed in the same ARGB decimal form that is saved.
             Dim esStamp = New Stamp(3, picColor.BackColor.ToArgb.ToString)
             Dim curDateFormat As String, t As String = ""
+            Dim fonts As New List(Of Font)
             For Each r As DataGridViewRow In gridStamp.Rows
                 ' CUR_DATE lines show the current date in the stored format. NAMEB_S and NAMEB_F
                 ' are replaced by the current bank's names. Every other type prints STR_TEXT
@@ -168,17 +171,23 @@ Public Class FrmPrintES
                     Case Else
                         t = r.Cells("STR_TEXT").Value.ToString
                 End Select
-                esStamp.AddText(t, New Font(r.Cells("FONT_NAME").Value.ToString,
+                Dim rowFont As New Font(r.Cells("FONT_NAME").Value.ToString,
                                           CSng(r.Cells("FONT_SIZE").Value),
                                           CType([Enum].Parse(GetType(FontStyle),
-                                              [Enum].Parse(GetType(FontStyle), r.Cells("FONT_STYLE").Value.ToString)), FontStyle)))
+                                              [Enum].Parse(GetType(FontStyle), r.Cells("FONT_STYLE").Value.ToString)), FontStyle))
+                fonts.Add(rowFont)
+                esStamp.AddText(t, rowFont)
             Next
             ' picStamp uses AutoSize, so the box takes the image's size.
             picStamp.Image = esStamp.CreateImage
+            For Each f As Font In fonts
+                f.Dispose()
+            Next
         Else
             ' An empty grid clears the preview instead of drawing a blank stamp.
             picStamp.Image = Nothing
         End If
+        If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
 
     Private Sub bAdd_Click(sender As Object, e As EventArgs) Handles bAdd.Click
@@ -198,6 +207,7 @@ Public Class FrmPrintES
 
             gridStamp.AddRow(row)
         End If
+        dlg.Dispose()
         Me.CreateStamp()
     End Sub
 
@@ -244,6 +254,7 @@ Public Class FrmPrintES
 
                 gridStamp.EditRow(gridStamp.CurrentRow.Index, row)
             End If
+            dlg.Dispose()
             Me.CreateStamp()
             ' The grid change is kept only in memory until Save is pressed. The reminder appears
             ' even if the dialog was cancelled.
@@ -391,7 +402,9 @@ Public Class FrmPrintES
                 For Each r As DataGridViewRow In gridStamp.Rows
                     ' The grid index, starting at 0, is passed as STR_ID, so ids are renumbered on
                     ' every save. FONT_SIZE goes through as Double.
-                    Me.TUNER_PRINT_ES_DETAILS_INSERT(r.Index, r.Cells("STR_TYPE").Value.ToString, r.Cells("STR_TEXT").Value.ToString, r.Cells("FONT_NAME").Value.ToString, r.Cells("FONT_SIZE").Value, r.Cells("FONT_STYLE").Value.ToString)
+                    If Not Me.TUNER_PRINT_ES_DETAILS_INSERT(r.Index, r.Cells("STR_TYPE").Value.ToString, r.Cells("STR_TEXT").Value.ToString, r.Cells("FONT_NAME").Value.ToString, r.Cells("FONT_SIZE").Value, r.Cells("FONT_STYLE").Value.ToString) Then
+                        Exit Sub
+                    End If
                 Next
 
                 BCCAS.Message.Information("Информация о штампе электронного документа сохранена.", "")
