@@ -73,9 +73,9 @@ Public Class FrmPrintSPR
         MsgBox("Cохранение настроек выполнено.", MsgBoxStyle.Information, Me.Text)
         Exit Sub
 Lerr:
-        On Error GoTo 0
         Beep()
         MsgBox("Ошибка записи информации в файл " & vbCrLf & gBCCASSETFileName & vbCrLf & Err.Description, MsgBoxStyle.Exclamation, _
                 "Сообщение об ошибке")
+        On Error GoTo 0
     End Sub
 End Class
