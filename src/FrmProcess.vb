@@ -48,6 +48,15 @@ Public Class FrmProcess
             Return
         End If
     End Sub
+
+    Private Sub FrmProcess_Disposed(ByVal sender As Object, ByVal e As EventArgs) _
+        Handles Me.Disposed
+
+        If gr IsNot Nothing Then
+            gr.Dispose()
+            gr = Nothing
+        End If
+    End Sub
 #End Region
 
 #Region "methods"
