@@ -244,10 +244,10 @@ Public Class FrmQuarter
         Dim hti As DataGrid.HitTestInfo = grdBANKS.HitTest(pt)
 
         ' Because the grid and its columns are read-only, the mark is flipped here in code. A
-        ' click in the first grid column of a data row flips the cell in grid column 1.
+        ' click in grid column 1 of a data row flips the cell in grid column 1.
         Dim colNumber As Integer = 1
 
-        If hti.Row >= 0 And hti.Column = 0 Then
+        If hti.Row >= 0 And hti.Column = colNumber Then
             grdBANKS.Item(hti.Row, colNumber) = Not CBool(grdBANKS.Item(hti.Row, colNumber))
         End If
 
