@@ -63,7 +63,7 @@ Public Class FrmR3VBK
             ts.GridColumnStyles.Clear()
             ts.AllowSorting = True
             ts.ReadOnly = True
-            ts.ColumnHeadersVisible = False
+            ts.ColumnHeadersVisible = True
             ' This must match the table name given to Fill, or the grid ignores this style and
             ' shows every column with default headers.
             ts.MappingName = "R3VBK"
