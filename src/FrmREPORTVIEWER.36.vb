@@ -367,17 +367,17 @@ Partial Public Class FrmReportViewer
         ' passed. From 01.07.2011 the labels are built in, and the chief accountant line is
         ' cleared. Earlier dates carry head and chief accountant labels.
         If Common.FormatDateForEqual(sDate) >= Common.FormatDateForEqual("01.01.2024") Then
-            objMOTCHET.DataDefinition.FormulaFields("txtDOL1").Text = "'" & Frm402.DolOtvLico & "'"
-            objMOTCHET.DataDefinition.FormulaFields("txtOtvLico").Text = "'" & Frm402.OtvLico & "'"
-            objMOTCHET.DataDefinition.FormulaFields("txtIspolnit").Text = "'" & Frm402.Ispolnit & "'"
+            objMOTCHET.DataDefinition.FormulaFields("txtDOL1").Text = "'" & Frm402.DolOtvLico.Replace("'", "''") & "'"
+            objMOTCHET.DataDefinition.FormulaFields("txtOtvLico").Text = "'" & Frm402.OtvLico.Replace("'", "''") & "'"
+            objMOTCHET.DataDefinition.FormulaFields("txtIspolnit").Text = "'" & Frm402.Ispolnit.Replace("'", "''") & "'"
         ElseIf Common.FormatDateForEqual(sDate) >= Common.FormatDateForEqual("01.07.2011") Then
-            objMOTCHET.DataDefinition.FormulaFields("txtOtvLico").Text = "'" & "Должностное лицо, уполномоченное подписывать Отчет   " & Frm402.OtvLico & "   (Ф.И.О)'"
+            objMOTCHET.DataDefinition.FormulaFields("txtOtvLico").Text = "'" & "Должностное лицо, уполномоченное подписывать Отчет   " & Frm402.OtvLico.Replace("'", "''") & "   (Ф.И.О)'"
             objMOTCHET.DataDefinition.FormulaFields("txtBuhgalter").Text = "''"
-            objMOTCHET.DataDefinition.FormulaFields("txtIspolnit").Text = "'" & "Исполнитель   " & Frm402.Ispolnit & "   (Ф.И.О)'"
+            objMOTCHET.DataDefinition.FormulaFields("txtIspolnit").Text = "'" & "Исполнитель   " & Frm402.Ispolnit.Replace("'", "''") & "   (Ф.И.О)'"
         Else
-            objMOTCHET.DataDefinition.FormulaFields("txtOtvLico").Text = "'" & "Руководитель   " & Frm402.OtvLico & "   (Ф.И.О)'"
+            objMOTCHET.DataDefinition.FormulaFields("txtOtvLico").Text = "'" & "Руководитель   " & Frm402.OtvLico.Replace("'", "''") & "   (Ф.И.О)'"
             objMOTCHET.DataDefinition.FormulaFields("txtBuhgalter").Text = "'" & "Главный бухгалтер      (Ф.И.О)'"
-            objMOTCHET.DataDefinition.FormulaFields("txtIspolnit").Text = "'" & "Исполнитель   " & Frm402.Ispolnit & "   (Ф.И.О)'"
+            objMOTCHET.DataDefinition.FormulaFields("txtIspolnit").Text = "'" & "Исполнитель   " & Frm402.Ispolnit.Replace("'", "''") & "   (Ф.И.О)'"
         End If
         objMOTCHET.DataDefinition.FormulaFields("txtTelephon").Text = "'" & Frm402.Telefon & "'"
         objMOTCHET.DataDefinition.FormulaFields("txtdate_report").Text = "'" & Frm402.DateRunRep & "'"

@@ -520,6 +520,7 @@ Public Class Jobs11_CalcReportsTests
                 f.cmbYear.Text = "2025"
                 f.cmbMonth.SelectedIndex = 6
                 f.cmbFIO_ISPOLNITEL.Text = "Сидоров С.С."
+                f.cmbFIO_BOSS.Text = "О'Нил О.О."
                 f.btnPrint.PerformClick()
             End Sub)
             answers.Yes = True
@@ -534,6 +535,8 @@ Public Class Jobs11_CalcReportsTests
         CloseViewers()
         Assert.Contains("F402_PRINT_SELECT", shown)
         Assert.Contains("ООО «Отчёт 402»", shown)
+        ' A head's name with an apostrophe stays one Crystal string literal (the quote doubled).
+        Assert.Contains("txtOtvLico = 'О''Нил О.О.'", shown)
     End Sub
 
     ' 11.39 Additional: UK as of a date, automatic mode: the saved settings (UK kinds, folder) are those the form
