@@ -160,7 +160,7 @@ Partial Public Class FrmRESIDENT
             ' dependent records exist. Any other code is shown raw.
             Select Case CInt(newCommand.Parameters("@RC").Value)
                 Case 0
-                    ' The Residents document is told about the deletion only on code 0.
+                    ' The Residents document is told about the deletion on codes 0 and 100.
                     MDI.DeleteDocument(MDI.MDIForm.Residents)
                     BCCAS.Message.Information("Изменения внесены в базу данных.", "Удаление информации о Клиенте Банка")
                 Case 10
@@ -176,6 +176,7 @@ Partial Public Class FrmRESIDENT
                 Case 50
                     BCCAS.Message.Information("Ошибка при удалении ссылок на графические документы.", "Удаление информации о Клиенте Банка")
                 Case 100
+                    MDI.DeleteDocument(MDI.MDIForm.Residents)
                     BCCAS.Message.Information("Клиент Банка был удален, но ошибка при регистрации события.", "Удаление информации о Клиенте Банка")
                 Case 400
                     BCCAS.Message.Information("Клиент Банка удалению не подлежит. Cуществуют УК (ПС), оформленные на данного Клиента.", "Удаление информации о Клиенте Банка")
