@@ -110,7 +110,7 @@ Partial Public Class FrmRESIDENT
         Dim cmd As SqlCommand = Current.Sql.NewSqlCommand("RESIDENT_NSET_EXIST", CommandType.StoredProcedure)
         With cmd.Parameters
             .AddWithValue("@BANK_ID", Current.Bank.ID)
-            .AddWithValue("@NSET", tbNSET.Text)
+            .AddWithValue("@NSET", NSet)
         End With
         Dim ret As Security.ExecuteInfo = BCCAS.Security.Sql.ExecuteCommand(cmd)
         If ret.Status = Security.ExecuteCommandStatus.OK Then
