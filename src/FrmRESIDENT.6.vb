@@ -483,11 +483,13 @@ Partial Public Class FrmRESIDENT
             ' Highlight colours are used only for the selected row inside the list, never in the
             ' edit area.
             If e.State.HasFlag(DrawItemState.Selected) And Not e.State.HasFlag(DrawItemState.ComboBoxEdit) Then
-                e.Graphics.FillRectangle(New SolidBrush(SystemColors.Highlight), e.Bounds)
-                e.Graphics.DrawString(s, e.Font, New SolidBrush(SystemColors.HighlightText), New Point(e.Bounds.X, e.Bounds.Y))
+                e.Graphics.FillRectangle(SystemBrushes.Highlight, e.Bounds)
+                e.Graphics.DrawString(s, e.Font, SystemBrushes.HighlightText, New Point(e.Bounds.X, e.Bounds.Y))
             Else
-                e.Graphics.FillRectangle(New SolidBrush(cmbx.BackColor), e.Bounds)
-                e.Graphics.DrawString(s, e.Font, New SolidBrush(cmbx.ForeColor), New Point(e.Bounds.X, e.Bounds.Y))
+                Using backBrush As New SolidBrush(cmbx.BackColor), foreBrush As New SolidBrush(cmbx.ForeColor)
+                    e.Graphics.FillRectangle(backBrush, e.Bounds)
+                    e.Graphics.DrawString(s, e.Font, foreBrush, New Point(e.Bounds.X, e.Bounds.Y))
+                End Using
                 ' The focus rectangle is drawn only in the non-highlighted branch.
                 e.DrawFocusRectangle()
             End If
@@ -509,11 +511,13 @@ Partial Public Class FrmRESIDENT
             If e.State.HasFlag(DrawItemState.ComboBoxEdit) Then s = drv("KOD").ToString
 
             If e.State.HasFlag(DrawItemState.Selected) And Not e.State.HasFlag(DrawItemState.ComboBoxEdit) Then
-                e.Graphics.FillRectangle(New SolidBrush(SystemColors.Highlight), e.Bounds)
-                e.Graphics.DrawString(s, e.Font, New SolidBrush(SystemColors.HighlightText), New Point(e.Bounds.X, e.Bounds.Y))
+                e.Graphics.FillRectangle(SystemBrushes.Highlight, e.Bounds)
+                e.Graphics.DrawString(s, e.Font, SystemBrushes.HighlightText, New Point(e.Bounds.X, e.Bounds.Y))
             Else
-                e.Graphics.FillRectangle(New SolidBrush(cmbx.BackColor), e.Bounds)
-                e.Graphics.DrawString(s, e.Font, New SolidBrush(cmbx.ForeColor), New Point(e.Bounds.X, e.Bounds.Y))
+                Using backBrush As New SolidBrush(cmbx.BackColor), foreBrush As New SolidBrush(cmbx.ForeColor)
+                    e.Graphics.FillRectangle(backBrush, e.Bounds)
+                    e.Graphics.DrawString(s, e.Font, foreBrush, New Point(e.Bounds.X, e.Bounds.Y))
+                End Using
                 e.DrawFocusRectangle()
             End If
         End If
