@@ -67,6 +67,7 @@ Partial Public Class FrmRESIDENT
         ' A blank or empty result from the picker leaves the field's existing text untouched, so
         ' an empty selection never clears a date already entered.
         dateDGREG.Text = IIf(SelectDate.sDate.Trim.Length > 0, SelectDate.sDate.Trim(), dateDGREG.Text)
+        SelectDate.Dispose()
     End Sub
 
     Private Sub dateSelectDGR_Click(sender As Object, e As EventArgs) Handles dateSelectDGR.Click
@@ -74,6 +75,7 @@ Partial Public Class FrmRESIDENT
         Dim SelectDate As New FrmMonth(sDate, False)
         SelectDate.ShowDialog()
         dateDGR.Text = IIf(SelectDate.sDate.Trim.Length > 0, SelectDate.sDate.Trim(), dateDGR.Text)
+        SelectDate.Dispose()
     End Sub
 
     Private Sub dateSelectD_ROGD_Click(sender As Object, e As EventArgs) Handles dateSelectD_ROGD.Click
@@ -81,6 +83,7 @@ Partial Public Class FrmRESIDENT
         Dim SelectDate As New FrmMonth(sDate, False)
         SelectDate.ShowDialog()
         dateD_ROGD.Text = IIf(SelectDate.sDate.Trim.Length > 0, SelectDate.sDate.Trim(), dateD_ROGD.Text)
+        SelectDate.Dispose()
 
     End Sub
 
@@ -89,6 +92,7 @@ Partial Public Class FrmRESIDENT
         Dim SelectDate As New FrmMonth(sDate, False)
         SelectDate.ShowDialog()
         dateID_DATE.Text = IIf(SelectDate.sDate.Trim.Length > 0, SelectDate.sDate.Trim(), dateID_DATE.Text)
+        SelectDate.Dispose()
 
     End Sub
 
@@ -99,6 +103,7 @@ Partial Public Class FrmRESIDENT
         ' Assigning Text here raises TextChanged, so a picked date also runs through
         ' FiltrInputDate, just like typed input.
         dateRF_ID_D_BEGIN.Text = IIf(SelectDate.sDate.Trim.Length > 0, SelectDate.sDate.Trim(), dateRF_ID_D_BEGIN.Text)
+        SelectDate.Dispose()
 
     End Sub
 
@@ -108,6 +113,7 @@ Partial Public Class FrmRESIDENT
         Dim SelectDate As New FrmMonth(sDate, False)
         SelectDate.ShowDialog()
         dateRF_ID_D_END.Text = IIf(SelectDate.sDate.Trim.Length > 0, SelectDate.sDate.Trim(), dateRF_ID_D_END.Text)
+        SelectDate.Dispose()
 
     End Sub
 
@@ -117,6 +123,7 @@ Partial Public Class FrmRESIDENT
         Dim SelectDate As New FrmMonth(sDate, False)
         SelectDate.ShowDialog()
         dateRF_MCARD_D_BEGIN.Text = IIf(SelectDate.sDate.Trim.Length > 0, SelectDate.sDate.Trim(), dateRF_MCARD_D_BEGIN.Text)
+        SelectDate.Dispose()
     End Sub
 
 
@@ -125,6 +132,7 @@ Partial Public Class FrmRESIDENT
         Dim SelectDate As New FrmMonth(sDate, False)
         SelectDate.ShowDialog()
         dateRF_MCARD_D_END.Text = IIf(SelectDate.sDate.Trim.Length > 0, SelectDate.sDate.Trim(), dateRF_MCARD_D_END.Text)
+        SelectDate.Dispose()
     End Sub
 
 
@@ -133,6 +141,7 @@ Partial Public Class FrmRESIDENT
         Dim SelectDate As New FrmMonth(sDate, False)
         SelectDate.ShowDialog()
         dateDREG_BANK.Text = IIf(SelectDate.sDate.Trim.Length > 0, SelectDate.sDate.Trim(), dateDREG_BANK.Text)
+        SelectDate.Dispose()
     End Sub
 
 #End Region
