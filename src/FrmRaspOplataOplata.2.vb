@@ -12,6 +12,7 @@ Partial Public Class FrmRaspOplataOplata
     Dim blnStopAction As Boolean = False
     Dim strSUMMA_ITOGO As Decimal = 0
     Dim intTYPE_Oplata As Integer = 0
+    Dim blnRaspImpossible As Boolean = False
 #End Region
 
 
@@ -41,6 +42,7 @@ Partial Public Class FrmRaspOplataOplata
 
         ' Show info on oplata
         FillFields()
+        If IsDisposed Then Exit Sub
 
         ' Show info in DataGrids
         Load_Grid_Raspr()
@@ -200,8 +202,9 @@ Partial Public Class FrmRaspOplataOplata
             If IsDBNull(ds.Tables(0).Rows(0).Item("DIRECTION")) Then
                 OPLATA_DIRECTION = ""
                 Common.MsgError("В Платёже не указано направление. Распределение невозможно.", Text)
-                ' SetEnblBtns, which Load calls after FillFields, sets these three controls again
-                ' from the row counts and the remainder only.
+                ' SetEnblBtns, which Load calls after FillFields, keeps these three controls off
+                ' while blnRaspImpossible is set.
+                blnRaspImpossible = True
                 btnAutoRasp.Enabled = False
                 btnHandRasp.Enabled = False
                 TxtSumRasp.Enabled = False
@@ -211,6 +214,7 @@ Partial Public Class FrmRaspOplataOplata
             If IsDBNull(ds.Tables(0).Rows(0).Item("KODOP")) Then
                 OPLATA_KODOP = ""
                 Common.MsgError("В Платёже не указан код валютной операции. Распределение невозможно.", Text)
+                blnRaspImpossible = True
                 btnAutoRasp.Enabled = False
                 btnHandRasp.Enabled = False
                 TxtSumRasp.Enabled = False
@@ -257,9 +261,9 @@ Partial Public Class FrmRaspOplataOplata
     End Sub
 
     Private Sub SetEnblBtns()
-        ' Or evaluates both sides, so the remainder box is parsed with CDbl even when there are no
-        ' unallocated rows. An empty box makes CDbl throw.
-        If GridsNotRaspRowCount <= 0 Or CDbl(TxtRasp_SUMK_Ostatok.Text.Trim) <= 0 Then
+        ' OrElse stops early, so the remainder box is parsed with CDbl only when there are
+        ' unallocated rows and it is not empty.
+        If blnRaspImpossible OrElse GridsNotRaspRowCount <= 0 OrElse TxtRasp_SUMK_Ostatok.Text.Trim.Length = 0 OrElse CDbl(TxtRasp_SUMK_Ostatok.Text.Trim) <= 0 Then
             btnAutoRasp.Enabled = False
             btnHandRasp.Enabled = False
             TxtSumRasp.Enabled = False
