@@ -43,6 +43,7 @@ Partial Public Class FrmRaspOplataSPR_CONFIRM
         TabPageNull.Dispose()
 
         FillFields()
+        If Me.IsDisposed Then Exit Sub
         Load_Grid_Raspr()
         ' This must follow FillFields, because FillFields sets intTYPE_Oplata (sent as
         ' @FLAG_SELECT) and the payment remainder used to prefill TxtSumRasp.
@@ -287,7 +288,7 @@ Partial Public Class FrmRaspOplataSPR_CONFIRM
     Private Sub SetEnblBtns()
         ' Allocation controls are enabled only when unallocated documents exist and the payment
         ' remainder is above zero. Cancel controls need at least one allocated row.
-        If GridsNotRaspRowCount <= 0 Or CDbl(TxtRasp_SUMK_Ostatok.Text.Trim) <= 0 Then
+        If GridsNotRaspRowCount <= 0 OrElse TxtRasp_SUMK_Ostatok.Text.Trim.Length = 0 OrElse CDbl(TxtRasp_SUMK_Ostatok.Text.Trim) <= 0 Then
             btnAutoRasp.Enabled = False
             btnHandRasp.Enabled = False
             TxtSumRasp.Enabled = False
