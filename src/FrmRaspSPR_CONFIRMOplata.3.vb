@@ -6,6 +6,8 @@ Imports BCCAS
 Partial Public Class FrmRaspSPR_CONFIRMOplata
     Inherits Form
 
+    Private _noKODD As Boolean
+
     Public Sub New(resident_id As Integer, pd_id As Integer)
         InitializeComponent()
         _resident_id = resident_id
@@ -20,6 +22,7 @@ Partial Public Class FrmRaspSPR_CONFIRMOplata
         ' loads use. SetEnblBtns reads the row counts the loads set. The audit check runs last so
         ' it overrides the enabling.
         FillFields()
+        If Me.IsDisposed Then Return
         Load_Grids_Raspr()
         Load_Grid_NotRaspr()
         SetEnblBtns()
@@ -184,6 +187,7 @@ Partial Public Class FrmRaspSPR_CONFIRMOplata
                 ' code is still passed to the type check below.
                 If IsDBNull(ds.Tables(0).Rows(0).Item("KODD")) Then
                     str_KODD = ""
+                    _noKODD = True
                     MsgError("В ПД не указан код вида документа. Распределение невозможно.", Me.Text)
                     btnAutoRasp.Enabled = False
                     btnHandRasp.Enabled = False
@@ -256,7 +260,7 @@ Partial Public Class FrmRaspSPR_CONFIRMOplata
     Private Sub SetEnblBtns()
 
         '---Кнопки распределения и поле сумма к расп.
-        If GridsNotRaspRowCount <= 0 Or CDbl(TxtRasp_SUMK_Ostatok.Text.Trim()) <= 0 Then
+        If _noKODD OrElse GridsNotRaspRowCount <= 0 OrElse TxtRasp_SUMK_Ostatok.Text.Trim().Length = 0 OrElse CDbl(TxtRasp_SUMK_Ostatok.Text.Trim()) <= 0 Then
             btnAutoRasp.Enabled = False
             btnHandRasp.Enabled = False
             TxtSumRasp.Enabled = False
