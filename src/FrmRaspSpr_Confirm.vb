@@ -72,6 +72,7 @@ Public Class FrmRaspSpr_Confirm
                                                 gridPD.CurrentRow.Cells("PD_ID").FormattedValue)
 
         rez.ShowDialog()
+        rez.Dispose()
         ' The grid is reloaded whatever the dialog returned, so the distributed and remaining sums
         ' show the stored state.
         FillGrid()
@@ -284,6 +285,7 @@ Public Class FrmRaspSpr_Confirm
                                                 gridPD.CurrentRow.Cells("PD_ID").FormattedValue)
 
         rez.ShowDialog()
+        rez.Dispose()
         FillGrid()
     End Sub
 

@@ -71,7 +71,7 @@ Public Class Jobs16_MoreTests
         Try
             Dim name As String = Nothing
             Dim ids = NewContractWithPdAndPayment("Распределение", name, "2")
-            Dim distributed As DataGridViewRow = Nothing
+            Dim distributed As Dictionary(Of String, Object) = Nothing
             Using answers = New ModalAnswers()
                 answers.Answer(Of FrmRaspSpr_Confirm)(
                     Sub(f)
@@ -85,15 +85,15 @@ Public Class Jobs16_MoreTests
                         f.gridHandN.CurrentCell = f.gridHandN.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("HN_OPL_ID").Value) = ids(2)).Cells("HN_OPL_ID")
                         f.TxtSumRasp.Text = "100,00"
                         Run(f, "btnHandRasp_Click")
-                        distributed = f.gridHand.Rows.Cast(Of DataGridViewRow).Single()
+                        distributed = f.gridHand.Rows.Cast(Of DataGridViewRow).Single().Cells.Cast(Of DataGridViewCell).ToDictionary(Function(c) c.OwningColumn.Name, Function(c) c.Value)
                     End Sub)
                 Run(main, "mnuRaspredPD_Click")
                 Assert.Equal({"Распределение ПД на Платежи (Импорт товаров): Распределение выполнено успешно. OK"}, answers.Texts)
             End Using
-            Assert.Equal(ids(2), CInt(distributed.Cells("H_OPL_ID").Value))
-            Assert.Equal(100D, CDec(distributed.Cells("H_SUM_RASPR_THIS_PD").Value))
-            Assert.Equal(400D, CDec(distributed.Cells("H_SUM_OST").Value))
-            Assert.Equal(Today, CDate(distributed.Cells("H_D_RASPR_THIS_PD").Value).Date)
+            Assert.Equal(ids(2), CInt(distributed("H_OPL_ID")))
+            Assert.Equal(100D, CDec(distributed("H_SUM_RASPR_THIS_PD")))
+            Assert.Equal(400D, CDec(distributed("H_SUM_OST")))
+            Assert.Equal(Today, CDate(distributed("H_D_RASPR_THIS_PD")).Date)
         Finally
             CloseMainWindow()
         End Try
