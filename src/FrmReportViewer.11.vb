@@ -55,6 +55,8 @@ Partial Public Class FrmReportViewer
         Dim QueryInfoPS_SELECT_PRINT As ExecuteQueryInfo = Sql.ExecuteQuery(cmdPS_SELECT_PRINT)
         If QueryInfoPS_SELECT_PRINT.Status <> ExecuteCommandStatus.Executed Then
             Message.Error("Ошибка при формировании отчёта.", QueryInfoPS_SELECT_PRINT.Error)
+            rptdoc.Dispose()
+            Exit Sub
         End If
         ' The table is named before binding so that it matches the table name the main report
         ' expects.
@@ -306,8 +308,11 @@ Partial Public Class FrmReportViewer
                 Viewer.ReportSource = rptdoc
             Case Is = 1
                 ' Prints pages 1 through 9999, collated, in the number of copies requested.
-                rptdoc.PrintToPrinter(Copies, True, 1, 9999)
-                rptdoc.Dispose()
+                Try
+                    rptdoc.PrintToPrinter(Copies, True, 1, 9999)
+                Finally
+                    rptdoc.Dispose()
+                End Try
             Case Is = 2
                 ' The comparison ignores case. Any format other than XLS or PDF, including an
                 ' empty string, goes to Word.
@@ -321,6 +326,7 @@ Partial Public Class FrmReportViewer
                             rptdoc.Dispose()
                         Catch ex As Exception
                             Message.Error("Произошла ошибка при сохранении печатной формы ВБК по контракту (181-И)." + vbNewLine + "Не удалось сформировать файл: " + vbNewLine + FileName + sExt + vbNewLine + "Возможно, файл открыт другой программой.", ex, "Отчет " + rptdoc.ResourceName.ToString)
+                            rptdoc.Dispose()
                         End Try
 
                     Case "PDF"
@@ -331,6 +337,7 @@ Partial Public Class FrmReportViewer
                             rptdoc.Dispose()
                         Catch ex As Exception
                             Message.Error("Произошла ошибка при сохранении печатной формы ВБК по контракту (181-И)." + vbNewLine + "Не удалось сформировать файл: " + vbNewLine + FileName + ".pdf" + vbNewLine + "Возможно, файл открыт другой программой.", ex, "Отчет " + rptdoc.ResourceName.ToString)
+                            rptdoc.Dispose()
                         End Try
 
                     Case Else
@@ -339,6 +346,7 @@ Partial Public Class FrmReportViewer
                             rptdoc.Dispose()
                         Catch ex As Exception
                             Message.Error("Произошла ошибка при сохранении печатной формы ВБК по контракту (181-И)." + vbNewLine + "Не удалось сформировать файл: " + vbNewLine + FileName + ".doc" + vbNewLine + "Возможно, файл открыт другой программой.", ex, "Отчет " + rptdoc.ResourceName.ToString)
+                            rptdoc.Dispose()
                         End Try
 
                 End Select
