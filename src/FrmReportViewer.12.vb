@@ -26,9 +26,13 @@ Partial Public Class FrmReportViewer
         comm.Parameters.AddWithValue("@RESIDENT_ID", CInt(RESIDENT_ID))
         comm.Parameters.AddWithValue("@PS_ID", CInt(PS_ID))
         rez = Security.Sql.ExecuteQuery(comm)
-        ' The error message does not return from the method, so the later queries and report setup
-        ' still run after a failed query.
-        If rez.Status <> ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка при формировании отчёта.", rez.Error, "")
+        ' After the error message the method returns, so the later queries and report setup
+        ' do not run after a failed query.
+        If rez.Status <> ExecuteCommandStatus.Success Then
+            BCCAS.Message.Error("Ошибка при формировании отчёта.", rez.Error, "")
+            report.Dispose()
+            Exit Sub
+        End If
         ' Crystal Reports matches a DataTable to the report's table by name, so this name must
         ' stay equal to the table name in the main report.
         rez.DT.TableName = "PS_SELECT_PRINT"
@@ -257,6 +261,7 @@ Partial Public Class FrmReportViewer
                 Catch ex As Exception
                     BCCAS.Message.Error("Произошла ошибка при сохранении печатной формы ВБК по контракту (181-И)." + Chr(13) + Chr(10) + _
                            "Не удалось сформировать файл: " + Chr(13) + Chr(10) + FileName + ext + Chr(13) + Chr(10) + "Возможно, файл открыт другой программой.", ex, "Отчет " + report.ResourceName)
+                    report.Dispose()
 
                 End Try
 
