@@ -296,6 +296,7 @@ Partial Public Class FrmReportViewer
                                   "Не удалось сформировать файл: " & vbNewLine & _
                                   FileName & ext & vbNewLine & _
                                   "Возможно, файл открыт другой программой.", ex, "Отчет " & myRpt.ResourceName)
+                    myRpt.Dispose()
                 End Try
         End Select
     End Sub
