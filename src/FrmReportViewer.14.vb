@@ -258,6 +258,7 @@ Partial Public Class FrmReportViewer
                     ' The message gives the full target path, with a file held open by another
                     ' program as the likely cause.
                     BCCAS.Message.Error("Произошла ошибка при сохранении печатной формы ВБК по контракту (138-И с учетом 3016-У)." & vbCrLf & "Не удалось сформировать файл: " & vbCrLf & FileName & strExt & vbCrLf & "Возможно, файл открыт другой программой.", ex, "Отчет " & cryVBK.ResourceName)
+                    cryVBK.Dispose()
                 End Try
         End Select
     End Sub
