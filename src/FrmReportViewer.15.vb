@@ -221,10 +221,11 @@ Partial Public Class FrmReportViewer
                     ' FileName is given without an extension, and the extension chosen above is
                     ' appended here.
                     rpt.ExportToDisk(exportType, FileName & sExt)
-                    rpt.Dispose()
                 Catch ex As Exception
                     ' The message shows the full target path.
                     BCCAS.Message.Error("Произошла ошибка при сохранении печатной формы ВБК по контракту (138-И)." & vbCrLf & "Не удалось сформировать файл: " & vbCrLf & FileName & sExt & vbCrLf & "Возможно, файл открыт другой программой.", ex, "Отчет " & rpt.ResourceName)
+                Finally
+                    rpt.Dispose()
                 End Try
         End Select
     End Sub
