@@ -379,6 +379,7 @@ Print_VBK_CONTRAKT_117I:
                                 ' The message names the full target file, so the user can see
                                 ' which file could not be written.
                                 BCCAS.Message.Error("Произошла ошибка при сохранении печатной формы ВБК по контракту (117-И)." & Chr(13) & Chr(10) & "Не удалось сформировать файл: " & Chr(13) & Chr(10) & FileName & Ext & Chr(13) & Chr(10) & "Возможно, файл открыт другой программой.", ex, "Отчет " & _reportDocument.ResourceName)
+                                _reportDocument.Dispose()
                             End Try
                     End Select
                 End If
