@@ -184,6 +184,7 @@ Partial Public Class FrmReportViewer
         Dim qi As ExecuteQueryInfo = Sql.ExecuteQuery(cmd)
         If qi.Status <> ExecuteCommandStatus.Success Then
             Message.Error("Ошибка при формировании отчёта.", qi.Error, "")
+            Exit Sub
         End If
         ' The table name must match the name the report design expects.
         qi.DT.TableName = "PS_SELECT_BY_ID"
@@ -219,6 +220,7 @@ Partial Public Class FrmReportViewer
         Dim qi2 As ExecuteQueryInfo = Sql.ExecuteQuery(cmd2)
         If qi2.Status <> ExecuteCommandStatus.Success Then
             Message.Error("Ошибка при формировании отчёта.", qi2.Error, "")
+            Exit Sub
         End If
 
         Dim cmd3 = Current.Sql.NewSqlCommand("dbo.PS_V_II_G_234_DETAILS", CommandType.StoredProcedure)
@@ -229,6 +231,7 @@ Partial Public Class FrmReportViewer
         Dim qi3 As ExecuteQueryInfo = Sql.ExecuteQuery(cmd3)
         If qi3.Status <> ExecuteCommandStatus.Success Then
             Message.Error("Ошибка при формировании отчёта.", qi3.Error, "")
+            Exit Sub
         End If
 
         Dim cmd4 = Current.Sql.NewSqlCommand("dbo.PS_V_II_G_5_DETAILS", CommandType.StoredProcedure)
@@ -239,6 +242,7 @@ Partial Public Class FrmReportViewer
         Dim qi4 As ExecuteQueryInfo = Sql.ExecuteQuery(cmd4)
         If qi4.Status <> ExecuteCommandStatus.Success Then
             Message.Error("Ошибка при формировании отчёта.", qi4.Error, "")
+            Exit Sub
         End If
 
         Dim cmd5 = Current.Sql.NewSqlCommand("dbo.PS_V_II_G_6_DETAILS", CommandType.StoredProcedure)
@@ -249,6 +253,7 @@ Partial Public Class FrmReportViewer
         Dim qi5 As ExecuteQueryInfo = Sql.ExecuteQuery(cmd5)
         If qi5.Status <> ExecuteCommandStatus.Success Then
             Message.Error("Ошибка при формировании отчёта.", qi5.Error, "")
+            Exit Sub
         End If
 
         Dim subreport As CrystalDecisions.CrystalReports.Engine.ReportDocument
@@ -287,6 +292,7 @@ Partial Public Class FrmReportViewer
         Dim qi As ExecuteQueryInfo = Sql.ExecuteQuery(cmd)
         If qi.Status <> ExecuteCommandStatus.Success Then
             Message.Error("Ошибка при формировании отчёта.", qi.Error, "")
+            Exit Sub
         End If
         qi.DT.TableName = "PS_SELECT_BY_ID"
         dt = qi.DT
