@@ -329,6 +329,7 @@ Partial Public Class FrmReportViewer
                     ' The path in the message is built the same way as the export target, so it
                     ' shows the exact file that could not be written.
                     BCCAS.Message.Error("Произошла ошибка при сохранении печатной формы ""Подробности нарушения требований статьи 19 часть 1 пункт 3 (основной долг)""." & vbCrLf & "Не удалось сформировать файл: " & vbCrLf & FileName & FileExt & vbCrLf & "Возможно, файл открыт другой программой.", ex, "Отчет " & Report.ResourceName)
+                    Report.Dispose()
                 End Try
         End Select
     End Sub
