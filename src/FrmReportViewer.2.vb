@@ -320,6 +320,7 @@ Partial Public Class FrmReportViewer
                                    FileName & FileEx & vbCrLf &
                                   "Возможно, файл открыт другой программой.",
                                    ex, "Отчет " & Report.ResourceName)
+                    Report.Dispose()
                 End Try
 
         End Select
