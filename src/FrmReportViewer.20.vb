@@ -194,14 +194,15 @@ Partial Public Class FrmReportViewer
                 Try
                     ' сохраняем файл на диск
                     rpt_MAIN.ExportToDisk(EXPORT_EXT, FileName & EXPORT)
-                    ' Dispose is reached only when ExportToDisk returns without throwing.
+                    ' On success the report is released here, on failure after the message.
                     rpt_MAIN.Dispose()
 
                 Catch ex As Exception
-                    ' rpt_MAIN can still be read here, because Dispose runs only after a
-                    ' successful export. The message includes the full file name that was
+                    ' rpt_MAIN can still be read here, because it is disposed only after the
+                    ' message is shown. The message includes the full file name that was
                     ' attempted.
                     BCCAS.Message.Error("Произошла ошибка при сохранении печатной формы ""Подробности нарушения требований статьи 19 часть 1 пункт 3 (процентные платежи)""." & vbCrLf & "Не удалось сформировать файл: " & vbCrLf & FileName & EXPORT & vbCrLf & "Возможно, файл открыт другой программой.", ex, "Отчет " & rpt_MAIN.ResourceName)
+                    rpt_MAIN.Dispose()
                 End Try
 
         End Select
@@ -391,6 +392,7 @@ Partial Public Class FrmReportViewer
 
                 Catch ex As Exception
                     BCCAS.Message.Error("Произошла ошибка при сохранении печатной формы ""Подробности нарушения требований статьи 19 часть 1 пункт 2""." & vbCrLf & "Не удалось сформировать файл: " & vbCrLf & FileName & EXPORT & vbCrLf & "Возможно, файл открыт другой программой.", ex, "Отчет " & rpt_MAIN.ResourceName)
+                    rpt_MAIN.Dispose()
                 End Try
 
         End Select
@@ -557,9 +559,10 @@ Partial Public Class FrmReportViewer
                     rpt_MAIN.Dispose()
 
                 Catch ex As Exception
-                    ' The report is still usable here, since Dispose runs only after a successful
-                    ' export.
+                    ' The report is still usable here, since it is disposed only after the
+                    ' message is shown.
                     BCCAS.Message.Error("Произошла ошибка при сохранении печатной формы ""Подробности нарушения требований статьи 19 часть 1 пункт 1""." & vbCrLf & "Не удалось сформировать файл: " & vbCrLf & FileName & EXPORT & vbCrLf & "Возможно, файл открыт другой программой.", ex, "Отчет " & rpt_MAIN.ResourceName)
+                    rpt_MAIN.Dispose()
                 End Try
 
         End Select
