@@ -203,6 +203,7 @@ Partial Public Class FrmReportViewer
                 Viewer.ReportSource = CrpObj
             Case 1
                 CrpObj.PrintToPrinter(1, True, 1, 9999)
+                CrpObj.Dispose()
         End Select
     End Sub
 
