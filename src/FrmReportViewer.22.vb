@@ -64,6 +64,7 @@ Partial Public Class FrmReportViewer : Inherits System.Windows.Forms.Form
 
         If Not (Result.Status = Security.ExecuteCommandStatus.NoError) Then
             Message.Error("Ошибка при формировании отчёта.", Result.Error)
+            Exit Sub
         End If
 
         ' SetDataSource matches the DataTable to the report's table by name, so this string must
@@ -219,6 +220,7 @@ Partial Public Class FrmReportViewer : Inherits System.Windows.Forms.Form
 
         If Not (Result.Status = Security.ExecuteCommandStatus.NoError) Then
             Message.Error("Ошибка при формировании отчёта.", Result.Error)
+            Exit Sub
         End If
 
         Result.DT.TableName = "OTCHET_VIOLATIONS"
@@ -280,6 +282,7 @@ Partial Public Class FrmReportViewer : Inherits System.Windows.Forms.Form
 
         If Not (Result.Status = Security.ExecuteCommandStatus.NoError) Then
             Message.Error("Ошибка при формировании отчёта.", Result.Error)
+            Exit Sub
         End If
 
         Result.DT.TableName = "UK_SELECT_FOR_PROLONG"
@@ -318,6 +321,7 @@ Partial Public Class FrmReportViewer : Inherits System.Windows.Forms.Form
 
         If Not (Result.Status = Security.ExecuteCommandStatus.NoError) Then
             Message.Error("Ошибка при формировании отчёта.", Result.Error)
+            Exit Sub
         End If
 
         Result.DT.TableName = "STAT_OVK"
@@ -369,6 +373,7 @@ Partial Public Class FrmReportViewer : Inherits System.Windows.Forms.Form
                                                 ControlChars.NewLine,
                                                 "Возможно, файл открыт другой программой."),
                                   ex, String.Concat("Отчет ", Report.ResourceName))
+                    Report.Dispose()
                 End Try
 
         End Select
