@@ -178,6 +178,7 @@ Partial Public Class FrmReportViewer
                     Message.Error("Произошла ошибка при сохранении печатной формы СВО (138-И)." & vbCrLf & _
                                     "Не удалось сформировать файл: " & vbCrLf & FileName + ext & vbCrLf & _
                                     "Возможно, файл открыт другой программой.", ex, "Отчет " & report.ResourceName)
+                    report.Dispose()
                 End Try
         End Select
 
