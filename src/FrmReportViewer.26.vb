@@ -97,9 +97,10 @@ Partial Public Class FrmReportViewer
                     ' report.
                     Report.RecordSelectionFormula = FrmReportViewer.Viewer.SelectionFormula
                     Report.ExportToDisk(FormatExp, FileName & Ext)
-                    Report.Dispose()
                 Catch ex As Exception
                     Message.Error("Произошла ошибка при сохранении печатной формы СПД (117-И)." + ControlChars.NewLine + "Не удалось сформировать файл: " + ControlChars.NewLine + FileName & Ext + ControlChars.NewLine + "Возможно, файл открыт другой программой.", ex, "Отчет " & Report.ResourceName)
+                Finally
+                    Report.Dispose()
                 End Try
         End Select
     End Sub
