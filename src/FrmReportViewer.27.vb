@@ -181,9 +181,10 @@ Partial Public Class FrmReportViewer
             rpt.DataDefinition.FormulaFields("txtDATE_END_S_PO").Text = "'Дата завершения исполнения обязательств  c   " + sD_END_BEG.Trim + "  по   " + sD_END_END.Trim + "'"
         End If
 
-        ' This compares the untrimmed text, while the parameter above went through CInt. For
-        ' example, " 2" filters by state 2 but leaves the caption blank. Codes 1 to 4 are zero,
+        ' This compares the trimmed text, so surrounding whitespace is ignored here as it is by
+        ' the CInt conversion above. Codes 1 to 4 are zero,
         ' positive, negative and non-zero balance.
+        sSALDO_STATE = sSALDO_STATE.Trim
         If sSALDO_STATE = "1" Then
             rpt.DataDefinition.FormulaFields("txtSUM_SALDO").Text = "'Сальдо расчётов нулевое'"
         ElseIf sSALDO_STATE = "2" Then
