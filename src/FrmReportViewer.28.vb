@@ -42,9 +42,12 @@ Partial Public Class FrmReportViewer
         Cmd.Parameters.AddWithValue("@RESIDENT_ID", RESIDENT_ID)
         Cmd.Parameters.AddWithValue("@PS_ID", PS_ID)
         Result = Sql.ExecuteQuery(Cmd)
-        ' A set Status shows the error message but does not stop the method, so the next lines
-        ' still read the result.
-        If Result.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", Result.Error, "")
+        ' A set Status shows the error message and ends the method, so the next lines never read
+        ' the failed result.
+        If Result.Status Then
+            BCCAS.Message.Error("Ошибка при формировании отчёта.", Result.Error, "")
+            Exit Sub
+        End If
         ' The table is renamed to the procedure name before it is bound to the main section of the
         ' report.
         Result.DT.TableName = "PS_SELECT_BY_ID"
