@@ -61,6 +61,8 @@ Partial Public Class FrmReportViewer
         Q = BCCAS.Security.Sql.ExecuteQuery(CMD)
         If Q.Status <> 0 Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", Q.Error, "")
+            OB_REZ.Dispose()
+            Exit Sub
         End If
         ' The report binds its data by table name, so this name has to match the table the report
         ' was designed with.
