@@ -22,10 +22,12 @@ Partial Public Class FrmReportViewer
 
         Dim qi As Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmdMain)
 
-        ' The error is shown, but the method does not stop here, and the following steps still
-        ' read qi.DT.
+        ' The error is shown and the method stops here, because the following steps read
+        ' qi.DT.
         If qi.Status <> Security.ExecuteCommandStatus.SUCCESS Then
             Message.Error("Ошибка при формировании отчёта.", qi.Error, "")
+            rpt.Dispose()
+            Exit Sub
         End If
 
         ' The main report binds this table by name, so the name must match the table the report
@@ -297,8 +299,11 @@ Partial Public Class FrmReportViewer
                 FrmReportViewer.Viewer.ReportSource = rpt
             Case 1
                 ' Collated copies of pages 1 through 9999. Any pages after 9999 are not printed.
-                rpt.PrintToPrinter(Copies, True, 1, 9999)
-                rpt.Dispose()
+                Try
+                    rpt.PrintToPrinter(Copies, True, 1, 9999)
+                Finally
+                    rpt.Dispose()
+                End Try
             Case 2
                 Dim FileEnd As String
                 Dim ExportType As Integer
@@ -324,11 +329,12 @@ Partial Public Class FrmReportViewer
                     rpt.ExportToDisk(ExportType, FileName & FileEnd)
                     rpt.Dispose()
                 Catch ex As Exception
-                    ' If the export fails, the report is not disposed, and its ResourceName labels
-                    ' the message.
+                    ' If the export fails, its ResourceName labels the message, and the report is
+                    ' then disposed.
                     Message.Error("Произошла ошибка при сохранении печатной формы ВБК по кредитному договору (181-И с учетом 4855-У)." & vbNewLine & _
                                   "Не удалось сформировать файл: " & vbNewLine & FileName & FileEnd & vbNewLine & _
                                   "Возможно, файл открыт другой программой.", ex, "Отчет " & rpt.ResourceName)
+                    rpt.Dispose()
                 End Try
         End Select
 
