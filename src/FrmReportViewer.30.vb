@@ -36,6 +36,8 @@ Partial Public Class FrmReportViewer
         Dim Info As ExecuteQueryInfo = Sql.ExecuteQuery(SqlCmd)
         If Info.Status <> 0 Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", Info.Error, "")
+            Report.Dispose()
+            Exit Sub
         End If
         ' The table is renamed so it matches the table name the main report expects when the
         ' DataTable is bound.
@@ -209,6 +211,7 @@ Partial Public Class FrmReportViewer
                                   "Не удалось сформировать файл: " & vbCrLf &
                                   FileName & FileType & vbCrLf &
                                   "Возможно, файл открыт другой программой.", ex, "Отчет " & Report.ResourceName)
+                    Report.Dispose()
                 End Try
         End Select
 
@@ -231,6 +234,8 @@ Partial Public Class FrmReportViewer
         Dim Info As ExecuteQueryInfo = Sql.ExecuteQuery(SqlCmd)
         If Info.Status <> 0 Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", Info.Error, "")
+            Report.Dispose()
+            Exit Sub
         End If
         Info.DT.TableName = "PS_SELECT_PRINT"
         Report.SetDataSource(Info.DT)
@@ -413,6 +418,7 @@ Partial Public Class FrmReportViewer
                                   "Не удалось сформировать файл: " & vbCrLf &
                                   FileName & FileType & vbCrLf &
                                   "Возможно, файл открыт другой программой.", ex, "Отчет " & Report.ResourceName)
+                    Report.Dispose()
                 End Try
         End Select
     End Sub
