@@ -45,9 +45,11 @@ Partial Public Class FrmReportViewer
         cmd.Parameters.AddWithValue("@PS_ID", CInt(PS_ID))
 
         Dim qi As ExecuteQueryInfo = Sql.ExecuteQuery(cmd)
-        ' A True Status is the failure case here. The error is shown and the method carries on.
+        ' A True Status is the failure case here. The error is shown and the method returns.
         If qi.Status Then
             Message.Error("Ошибка при формировании отчёта.", qi.Error, "")
+            rpt.Dispose()
+            Exit Sub
         End If
         ' The table is renamed before SetDataSource, so the report receives it as PS_SELECT_PRINT.
         qi.DT.TableName = "PS_SELECT_PRINT"
@@ -287,6 +289,7 @@ Partial Public Class FrmReportViewer
                     ' Export errors are caught and reported with the full target file name, and
                     ' the method then returns normally.
                     Message.Error("Произошла ошибка при формировании печатной формы ПС." & vbNewLine & "Не удалось сформировать файл: " & vbNewLine & FileName & ext & vbNewLine & "Возможно, файл открыт другой программой.", ex, "Отчет " & rpt.ResourceName)
+                    rpt.Dispose()
                 End Try
         End Select
 
@@ -468,6 +471,7 @@ Partial Public Class FrmReportViewer
 
                     ' Unlike the loan form, this message does not include the file name.
                     Message.Error("Произошла ошибка при формировании печатной формы ПС.", ex, "Отчет " & rpt.ResourceName)
+                    rpt.Dispose()
                 End Try
         End Select
 
