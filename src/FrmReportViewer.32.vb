@@ -267,6 +267,7 @@ Partial Public Class FrmReportViewer
                                              "Не удалось сформировать файл: " & Chr(13) & Chr(10) &
                                              FileName & ext & Chr(13) & Chr(10) &
                                              "Возможно, файл открыт другой программой.", ex, "Отчет " & rptDoc.ResourceName)
+                    rptDoc.Dispose()
                 End Try
             Case Else
         End Select
