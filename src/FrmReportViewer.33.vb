@@ -229,6 +229,7 @@ Partial Public Class FrmReportViewer
                     BCCAS.Message.Error("Произошла ошибка при формировании печатной формы ПС." + vbCrLf + _
                                         "Не удалось сформировать файл: " + vbCrLf + FileName + Ext + vbCrLf + _
                                         "Возможно, файл открыт другой программой.", ex, "Отчет " + Report.ResourceName)
+                    Report.Dispose()
                 End Try
         End Select
     End Sub
