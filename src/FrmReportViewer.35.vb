@@ -82,6 +82,7 @@ Partial Public Class FrmReportViewer
         Dim info As Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmd)
         If info.Status <> Security.ExecuteCommandStatus.Succeeded Then
             Message.Error("Ошибка при формировании отчёта.", info.Error, "")
+            Exit Sub
         End If
 
         ' The table name is what the report matches its tables against, so it must stay equal to
@@ -145,6 +146,7 @@ Partial Public Class FrmReportViewer
         Dim info2 As Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmd2)
         If info2.Status <> Security.ExecuteCommandStatus.Succeeded Then
             Message.Error("Ошибка при формировании отчёта.", info2.Error, "")
+            Exit Sub
         End If
 
         info2.DT.TableName = "ITOGI_OPLATA"
@@ -195,6 +197,7 @@ Partial Public Class FrmReportViewer
         Dim info As Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmd)
         If info.Status <> Security.ExecuteCommandStatus.Succeeded Then
             Message.Error("Ошибка при формировании отчёта.", info.Error, "")
+            Exit Sub
         End If
         info.DT.TableName = "F664_4_PERIOD_R1_PRINT_SELECT"
         rep1.SetDataSource(info.DT)
@@ -232,12 +235,12 @@ Partial Public Class FrmReportViewer
 
 
         ' Each value is wrapped in single quotes so that the formula evaluates to a string
-        ' literal. A quote inside the value would end the literal early.
-        rep1.DataDefinition.FormulaFields.Item("txtNameBank").Text = "'" & Common.gBankName.ToString.Trim & "'"
-        rep1.DataDefinition.FormulaFields.Item("txtNameBankS").Text = "'" & Common.gBankName_S.ToString.Trim & "'"
-        rep1.DataDefinition.FormulaFields.Item("txtNameBankB").Text = "'" & Common.gBankName_B.ToString.Trim & "'"
+        ' literal. Quotes inside the bank names and address are doubled to stay in the literal.
+        rep1.DataDefinition.FormulaFields.Item("txtNameBank").Text = "'" & Common.gBankName.ToString.Trim.Replace("'", "''") & "'"
+        rep1.DataDefinition.FormulaFields.Item("txtNameBankS").Text = "'" & Common.gBankName_S.ToString.Trim.Replace("'", "''") & "'"
+        rep1.DataDefinition.FormulaFields.Item("txtNameBankB").Text = "'" & Common.gBankName_B.ToString.Trim.Replace("'", "''") & "'"
 
-        rep1.DataDefinition.FormulaFields.Item("txtAddrBank").Text = "'" & Common.gBankPostAdres.ToString.Trim & "'"
+        rep1.DataDefinition.FormulaFields.Item("txtAddrBank").Text = "'" & Common.gBankPostAdres.ToString.Trim.Replace("'", "''") & "'"
 
 
         rep1.DataDefinition.FormulaFields.Item("txtOKATO").Text = "'" & Common.gBankOKATO.ToString.Trim & "'"
