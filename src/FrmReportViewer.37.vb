@@ -141,9 +141,9 @@ Partial Public Class FrmReportViewer
         End If
 
         ' Unlike the bank fields above, these three values are inserted without trimming.
-        Report.DataDefinition.FormulaFields("txtOtvLico").Text = "'" & sFIO_OTV_665 & "'"
-        Report.DataDefinition.FormulaFields("txtIspolnit").Text = "'" & sFIO_ISPOLNITEL & "'"
-        Report.DataDefinition.FormulaFields("txtTelephon").Text = "'" & sTELEFON & "'"
+        Report.DataDefinition.FormulaFields("txtOtvLico").Text = "'" & sFIO_OTV_665.Replace("'", "''") & "'"
+        Report.DataDefinition.FormulaFields("txtIspolnit").Text = "'" & sFIO_ISPOLNITEL.Replace("'", "''") & "'"
+        Report.DataDefinition.FormulaFields("txtTelephon").Text = "'" & sTELEFON.Replace("'", "''") & "'"
         Report.DataDefinition.FormulaFields("txtdate_report").Text = "'" & sDD & "'"
         Report.DataDefinition.FormulaFields("txtmonth_report").Text = "'" & sMM & "'"
         Report.DataDefinition.FormulaFields("txtyear_report").Text = "'" & sYYYY & "'"
@@ -166,11 +166,11 @@ Partial Public Class FrmReportViewer
                     ' the file is open in another program, the error is shown and the export
                     ' is not retried.
                     Report.ExportToDisk(ExportFormatType.WordForWindows, FileName)
-                    Report.Dispose()
                 Catch Exp As System.Exception
                     Message.Error("Произошла ошибка при сохранении отчета по форме 0409665." & vbCrLf & "Не удалось сформировать файл: " & vbCrLf & FileName & vbCrLf & "Возможно, файл открыт другой программой.", Exp, "Отчёт по форме 0409665")
                 End Try
             End If
+            Report.Dispose()
         Else
             Viewer.ReportSource = Report
         End If
@@ -274,7 +274,7 @@ Partial Public Class FrmReportViewer
 
         ' With a blank or whitespace group name the field is empty. Otherwise the name is
         ' shown after the "Группа Клиентов Банка - " label.
-        Report.DataDefinition.FormulaFields("Descr_Flags").Text = "'" & If(Not String.IsNullOrWhiteSpace(pGroupsName), "Группа Клиентов Банка - " & pGroupsName, "") & "'"
+        Report.DataDefinition.FormulaFields("Descr_Flags").Text = "'" & If(Not String.IsNullOrWhiteSpace(pGroupsName), "Группа Клиентов Банка - " & pGroupsName.Replace("'", "''"), "") & "'"
 
         'Настройки параметров печати
         Select Case TypePrint
