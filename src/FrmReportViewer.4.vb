@@ -31,6 +31,8 @@ Partial Public Class FrmReportViewer
         rst = Sql.ExecuteQuery(cmd)
         If rst.Status <> ExecuteCommandStatus.OK Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", rst.Error, "")
+            objReport_1.Dispose()
+            Exit Sub
         End If
         ' The main table is named after its procedure, and the report matches its data by that
         ' name.
@@ -47,6 +49,8 @@ Partial Public Class FrmReportViewer
         rstChild1 = Sql.ExecuteQuery(cmdChild1)
         If rstChild1.Status <> ExecuteCommandStatus.OK Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", rstChild1.Error, "")
+            objReport_1.Dispose()
+            Exit Sub
         End If
         'Раздел 3.2 Сведения о сумме и сроках привлечения (предоставления) траншей по кредитному договору
         Dim cmdChild3_2 As SqlClient.SqlCommand
@@ -59,6 +63,8 @@ Partial Public Class FrmReportViewer
         rstChild3_2 = Sql.ExecuteQuery(cmdChild3_2)
         If rstChild3_2.Status <> ExecuteCommandStatus.OK Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", rstChild3_2.Error, "")
+            objReport_1.Dispose()
+            Exit Sub
         End If
         'Раздел 4 Сведения о постановке на учет, переводе и снятии с учета кредитного договора
         Dim cmdChild4 As SqlClient.SqlCommand
@@ -71,6 +77,8 @@ Partial Public Class FrmReportViewer
         rstChild4 = Sql.ExecuteQuery(cmdChild4)
         If rstChild4.Status <> ExecuteCommandStatus.OK Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", rstChild4.Error, "")
+            objReport_1.Dispose()
+            Exit Sub
         End If
         'Раздел 5 Сведения о внесении изменений в раздел I "Учетная информация"
         Dim cmdChild5 As SqlClient.SqlCommand
@@ -86,6 +94,8 @@ Partial Public Class FrmReportViewer
         rstChild5 = Sql.ExecuteQuery(cmdChild5)
         If rstChild5.Status <> ExecuteCommandStatus.OK Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", rstChild5.Error, "")
+            objReport_1.Dispose()
+            Exit Sub
         End If
         '6 Раздел  Резервное подчиненное
         'Раздел 8.2 Графики погашения кредита и начисления процентов по кредитному договору (кредиту), по которым предусмотрено возникновение обязательств резидентов перед нерезидентом)
@@ -99,6 +109,8 @@ Partial Public Class FrmReportViewer
         rstChild8_2 = Sql.ExecuteQuery(cmdChild8_2)
         If rstChild8_2.Status <> ExecuteCommandStatus.OK Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", rstChild8_2.Error, "")
+            objReport_1.Dispose()
+            Exit Sub
         End If
         'Раздел 8.5 Сведения о полученном займе от нерезидента Республики Беларусь юридическому лицу Республики Беларусь
         Dim cmdChild8_5 As SqlClient.SqlCommand
@@ -111,6 +123,8 @@ Partial Public Class FrmReportViewer
         rstChild8_5 = Sql.ExecuteQuery(cmdChild8_5)
         If rstChild8_5.Status <> ExecuteCommandStatus.OK Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", rstChild8_5.Error, "")
+            objReport_1.Dispose()
+            Exit Sub
         End If
         'Раздел 9 Сведения о поступлениях и выплатах в оплату по кредитному договору
         Dim cmdChild9 As SqlClient.SqlCommand
@@ -124,6 +138,8 @@ Partial Public Class FrmReportViewer
         rstChild9 = Sql.ExecuteQuery(cmdChild9)
         If rstChild9.Status <> ExecuteCommandStatus.OK Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", rstChild9.Error, "")
+            objReport_1.Dispose()
+            Exit Sub
         End If
         'Раздел 10 Сведения о подтверждении выполнения обязательств по кредитному договору, по которому предусмотрено возникновение обязательства резидентов перед нерезидентом
         Dim cmdChild10 As SqlClient.SqlCommand
@@ -139,6 +155,8 @@ Partial Public Class FrmReportViewer
         rstChild10 = Sql.ExecuteQuery(cmdChild10)
         If rstChild10.Status <> ExecuteCommandStatus.OK Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", rstChild10.Error, "")
+            objReport_1.Dispose()
+            Exit Sub
         End If
         'Раздел 11 Сведения о непогашенной задолженности по кредиту, по которой предусмотрено возникновение обязательств резидентов перед нерезидентом
         Dim cmdChild11 As SqlClient.SqlCommand
@@ -151,6 +169,8 @@ Partial Public Class FrmReportViewer
         rstChild11 = Sql.ExecuteQuery(cmdChild11)
         If rstChild11.Status <> ExecuteCommandStatus.OK Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", rstChild11.Error, "")
+            objReport_1.Dispose()
+            Exit Sub
         End If
         '-----------28.01.2020 добавлены новые разделы
         '''Резервный раздел информации по графикам по выданному займу с предусмотренным возникновением обязательств  РБ перед нерезидентом 
@@ -171,6 +191,8 @@ Partial Public Class FrmReportViewer
         rstChild14 = Sql.ExecuteQuery(cmdChild14)
         If rstChild14.Status <> ExecuteCommandStatus.OK Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", rstChild14.Error, "")
+            objReport_1.Dispose()
+            Exit Sub
         End If
 
         '-----------------------
@@ -280,8 +302,11 @@ Partial Public Class FrmReportViewer
                 Viewer.ReportSource = objReport_1
             Case 1
                 ' Pages 1 to 9999 cover the whole form, and copies are collated.
-                objReport_1.PrintToPrinter(Copies, True, 1, 9999)
-                objReport_1.Dispose()
+                Try
+                    objReport_1.PrintToPrinter(Copies, True, 1, 9999)
+                Finally
+                    objReport_1.Dispose()
+                End Try
             Case 2
                 Dim W As String
                 W = ".doc"
@@ -309,6 +334,7 @@ Partial Public Class FrmReportViewer
                     ' The most likely cause of a failed save is that the target file is open in
                     ' another program.
                     BCCAS.Message.Error($"Произошла ошибка при сохранении печатной формы ВБК по кредитному договору (181-И).{vbNewLine}Не удалось сформировать файл: {vbNewLine}{FileName}{W}{vbNewLine}Возможно, файл открыт другой программой.", ex1, $"Отчет {objReport_1.ResourceName}")
+                    objReport_1.Dispose()
                 End Try
         End Select
     End Sub
