@@ -340,7 +340,7 @@ Public Class FrmSTAT_ARJ
         iStartNumber = CInt(tbNUM_F.Text.Trim)
         ir = 0
 
-        LbToolBar.Text = "Проверка и архивирование " & (UBound(aFileName) - 1).ToString & " выбранных квитанций ..."
+        LbToolBar.Text = "Проверка и архивирование " & UBound(aFileName).ToString & " выбранных квитанций ..."
         Application.DoEvents()
 
         For i = 0 To (UBound(aFileName) - 1) Step 1
@@ -469,7 +469,7 @@ Public Class FrmSTAT_ARJ
                 ir = 0
                 iStartNumber = iStartNumber + 1
 
-                LbToolBar.Text = "Проверено и добавлено в архив " & i.ToString & " из " & (UBound(aFileName) - 1).ToString & " выбранных квитанций ..."
+                LbToolBar.Text = "Проверено и добавлено в архив " & (i + 1).ToString & " из " & UBound(aFileName).ToString & " выбранных квитанций ..."
                 Application.DoEvents()
 
             End If
