@@ -328,7 +328,7 @@ Public Class FrmSTAT_ARJ_JOURNAL
 
             SQL = "EXECUTE STAT_ARJ_BANK_UPDATE @BANK_ID	        = " & gBANK_ID.ToString & ", " & _
                                              "@STAT_ARJ_BANK_ID  = " & GridDoc.CurrentRow.Cells("FILE_ID").FormattedValue.ToString & "," & _
-                                             " @STATUS_CHECK     = '" & pSTATUS & "'," & _
+                                             " @STATUS_CHECK     = @pSTATUS," & _
                                              " @PRIM             = @pPRIM" & "," & _
                                              " @DATE_O           = " & FormatDateForSQL(tbDATE_O.Text.Trim).ToString & ", " & _
                                              " @UID              = " & BCCAS.Current.User.UID.ToString & "," & _
@@ -336,6 +336,7 @@ Public Class FrmSTAT_ARJ_JOURNAL
 
             Dim sqlComm As New SqlDataAdapter(SQL, gConString)
             sqlComm.SelectCommand.Parameters.AddWithValue("@pPRIM", If(tbPRIM.Text.Trim.Length = 0, CObj(System.DBNull.Value), tbPRIM.Text.Trim))
+            sqlComm.SelectCommand.Parameters.AddWithValue("@pSTATUS", If(pSTATUS = "NULL", CObj(System.DBNull.Value), pSTATUS))
             sqlComm.SelectCommand.CommandTimeout = gCommandTimeout
             sqlComm.Fill(ds)
 
