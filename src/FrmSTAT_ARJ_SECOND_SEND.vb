@@ -768,7 +768,7 @@ Public Class FrmSTAT_ARJ_SECOND_SEND
                 KVIT_FILENAME_FullPath = TbFilePathToKVIT.Text.Trim & "\" & KVIT_FILENAME
 
                 ' Открываем файл для записи
-                Dim ForAFB As New FileStream(KVIT_FILENAME_FullPath, FileMode.OpenOrCreate, _
+                Dim ForAFB As New FileStream(KVIT_FILENAME_FullPath, FileMode.Create, _
                     FileAccess.Write)
                 ' Exit Try in the Catch leaves only this inner Try. The loop goes on with the next
                 ' receipt, and the success message is still shown at the end.
@@ -795,7 +795,7 @@ Public Class FrmSTAT_ARJ_SECOND_SEND
                 KVIT_FILENAME_FullPath = TbFilePathToKVIT.Text.Trim & "\" & KVIT_FILENAME
 
                 ' Открываем файл для записи
-                Dim ForAFB As New FileStream(KVIT_FILENAME_FullPath, FileMode.OpenOrCreate, _
+                Dim ForAFB As New FileStream(KVIT_FILENAME_FullPath, FileMode.Create, _
                     FileAccess.Write)
                 Try
                     ' Записываем массив байтов в файл
