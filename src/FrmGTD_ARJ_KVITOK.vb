@@ -339,7 +339,7 @@ Public Class FrmGTD_ARJ_KVITOK
                     STATUS_CHECK = "1"
                 Case Else
                     ' An undetermined status jumps to Node_Exit. The remaining chosen rows are not
-                    ' processed, the grid is not refilled, and the function returns False.
+                    ' processed, and the function returns False.
                     MsgBox("Статус архивного файла """ & GridDoc.ChosenRows(I).Cells("STATUS_CHECK").FormattedValue.ToString.Trim & """ не определен.", MsgBoxStyle.Exclamation, "Сообщение об ошибке")
                     GoTo Node_Exit
             End Select
@@ -433,6 +433,9 @@ Public Class FrmGTD_ARJ_KVITOK
         FillGrid(TbPath.Text)
         Exit Function
 Node_Exit:
+        LbToolBar.Text = ""
+        Cursor.Current = Cursors.Default
+        FillGrid(TbPath.Text)
     End Function
 
     Private Function SaveStatus(ByVal sPathToKVITOK As String, ByVal sSTATUS_CHECK As String) As Boolean
@@ -530,7 +533,7 @@ Node_Exit:
         GbContent.Enabled = True
         GbUslOtbora.Enabled = True
         GbADDForce.Enabled = True
-        btnSaveKvitok.Enabled = True
+        btnSaveKvitok.Enabled = GridDocCount > 0 AndAlso Not BCCAS.Current.User.IsAUDIT
         btnClose.Enabled = True
     End Sub
 
