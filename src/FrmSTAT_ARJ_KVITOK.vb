@@ -270,8 +270,7 @@ Public Class FrmSTAT_ARJ_KVITOK
             Dim ActionForDocument As String = GridDoc.ChosenRows(iCountChosenRows).Cells("STATUS_CHECK").FormattedValue.ToString.Trim
             ' Status texts map to database codes: "принят" gives 1 and "не принят" gives 2. Any
             ' other text, including the undefined status, aborts the whole run at that row. Rows
-            ' before it stay saved and moved. An early exit also skips the cursor reset, the
-            ' toolbar clear and the grid reload.
+            ' before it stay saved and moved.
             Select Case ActionForDocument
                 Case "не принят"
                     updCom = "2"
@@ -279,7 +278,7 @@ Public Class FrmSTAT_ARJ_KVITOK
                     updCom = "1"
                 Case Else
                     MsgBox("Статус архивного файла """ + GridDoc.ChosenRows(iCountChosenRows).Cells("STATUS_CHECK").FormattedValue.ToString.Trim + """ не определен.", MsgBoxStyle.Exclamation, "Сообщение об ошибке")
-                    Exit Function
+                    GoTo Node_Exit
             End Select
 
             'Сохраняем информацию об изменении статуса архивного файла в ARJ_BANK
@@ -305,7 +304,7 @@ Public Class FrmSTAT_ARJ_KVITOK
                                 UpdateARJ_BANK_DETAILS = False
                                 Beep()
                                 MsgBox("Ошибка при создании каталога " + vbCrLf + sNewDirectory + vbCrLf + vbCrLf + ecr.ToString, MsgBoxStyle.Exclamation, "Сообщение об ошибке")
-                                Exit Function
+                                GoTo Node_Exit
                             End Try
                         End If
                     End If  'tbNewDirectory.Text.Trim.Length>0
@@ -326,7 +325,7 @@ Public Class FrmSTAT_ARJ_KVITOK
                         UpdateARJ_BANK_DETAILS = False
                         Beep()
                         MsgBox("Ошибка при копировании файла уведомления " + vbCrLf + sFileName + vbCrLf + "из каталога " + TbPath.Text.Trim + vbCrLf + "в каталог   " + sNewDirectory + vbCrLf + vbCrLf + exm1.ToString, MsgBoxStyle.Exclamation, "Сообщение об ошибке")
-                        Exit Function
+                        GoTo Node_Exit
                     End Try
 
                     'Удаляем файл уведомления из исходного каталога
@@ -336,7 +335,7 @@ Public Class FrmSTAT_ARJ_KVITOK
                         UpdateARJ_BANK_DETAILS = False
                         Beep()
                         MsgBox("Ошибка при удалении файла уведомления " + vbCrLf + sFileName + vbCrLf + "из каталога " + TbPath.Text.Trim + vbCrLf + vbCrLf + exdel2.ToString, MsgBoxStyle.Exclamation, "Сообщение об ошибке")
-                        Exit Function
+                        GoTo Node_Exit
                     End Try
                 End If  'rbMoveKVIT.Checked=True
 
@@ -349,7 +348,7 @@ Public Class FrmSTAT_ARJ_KVITOK
                         UpdateARJ_BANK_DETAILS = False
                         Beep()
                         MsgBox("Ошибка при удалении файла уведомления " + vbCrLf + sFileName + vbCrLf + "из каталога " + TbPath.Text.Trim + vbCrLf + vbCrLf + exdel3.ToString, MsgBoxStyle.Exclamation, "Сообщение об ошибке")
-                        Exit Function
+                        GoTo Node_Exit
                     End Try
 
                 End If  'rbDeleteKVIT.Checked=True
@@ -369,6 +368,11 @@ Public Class FrmSTAT_ARJ_KVITOK
         If CountOK = CountProceedFile Then UpdateARJ_BANK_DETAILS = True
         ' Reloading drops moved or deleted files from the list and clears the current choice of
         ' rows.
+        Call FillGrid(TbPath.Text)
+        Exit Function
+Node_Exit:
+        LbToolBar.Text = ""
+        Cursor.Current = Cursors.Default
         Call FillGrid(TbPath.Text)
     End Function
 
@@ -459,8 +463,7 @@ Public Class FrmSTAT_ARJ_KVITOK
         GbContent.Enabled = True
         GbUslOtbora.Enabled = True
         GbADDForce.Enabled = True
-        ' The save button is enabled here regardless of what the preceding grid reload set.
-        btnSaveKvitok.Enabled = True
+        btnSaveKvitok.Enabled = GridDocCount > 0 AndAlso Not BCCAS.Current.User.IsAUDIT
         btnClose.Enabled = True
     End Sub
 
