@@ -998,21 +998,21 @@ Partial Public Class FrmGTD_ES
                         Case 10
                             MsgError("Ошибка при добавлении/коррекции сведений о ДТ. Обработка файла " & StrNFILE_ESDT, Me.Text)
                             strBAD = strBAD & " " & "".PadLeft(nLenAdd) & " I Ошибка при добавлении/коррекции сведений о ДТ." & vbCrLf
-                            Return RetValue
+                            Return False
                         Case 20
                             MsgError("Ошибка при добавлении информации в таблицу GTD_ES_ERROR. Обработка файла " & StrNFILE_ESDT, Me.Text)
                             strBAD = strBAD & " " & "".PadLeft(nLenAdd) & " I Ошибка при добавлении информации в таблицу GTD_ES_ERROR." & vbCrLf
-                            Return RetValue
+                            Return False
                         Case 30
                             MsgError("Ошибка при удалении информации из таблицы GTD_ES_ERROR. Обработка файла " & StrNFILE_ESDT, Me.Text)
                             strBAD = strBAD & " " & "".PadLeft(nLenAdd) & " I Ошибка при удалении информации из таблицы GTD_ES_ERROR." & vbCrLf
-                            Return RetValue
+                            Return False
                     End Select
 
                 Catch ex As Exception
                     MsgError("Ошибка при добавлении/коррекции сведений о ДТ. Обработка файла " & StrNFILE_ESDT & vbCrLf + ex.ToString, Me.Text)
                     strBAD = strBAD & " " & "".PadLeft(nLenAdd) & " I Ошибка при добавлении/коррекции сведений о ДТ." & vbCrLf
-                    Return RetValue
+                    Return False
                 Finally
                     gConString.Close()
                 End Try
@@ -1026,6 +1026,7 @@ Partial Public Class FrmGTD_ES
                         .CommandType = CommandType.StoredProcedure
                         .CommandTimeout = gCommandTimeout
                         .Connection.Open()
+                        Try
 
                         .CommandText = "GTD_ND_DELETE"
                         With .Parameters
@@ -1103,7 +1104,9 @@ Partial Public Class FrmGTD_ES
                             cmdINSERT = Nothing
                         End If            ' 015----- GTD_G44 ----
 
+                        Finally
                         .Connection.Close()
+                        End Try
                     End With
                 End If
 
