@@ -678,21 +678,21 @@ Partial Public Class FrmSTAT_ES
                     Case 10
                         MsgError("Ошибка при добавлении/коррекции сведений о статистической форме. Обработка файла " & sNFILE_ESSF, Me.Text)
                         strBAD = strBAD & " " & "".PadLeft(iKolvoPribel) & " I Ошибка при добавлении/коррекции сведений о статистической форме." & Chr(13) & Chr(10)
-                        GoTo 1
+                        rez = False : GoTo 1
                     Case 20
                         MsgError("Ошибка при добавлении информации в таблицу STAT_ES_ERROR. Обработка файла " & sNFILE_ESSF, Me.Text)
                         strBAD = strBAD & " " & "".PadLeft(iKolvoPribel) & " I Ошибка при добавлении информации в таблицу STAT_ES_ERROR." & Chr(13) & Chr(10)
-                        GoTo 1
+                        rez = False : GoTo 1
                     Case 30
                         MsgError("Ошибка при удалении информации из таблицы STAT_ES_ERROR. Обработка файла " & sNFILE_ESSF, Me.Text)
                         strBAD = strBAD & " " & "".PadLeft(iKolvoPribel) & " I Ошибка при удалении информации из таблицы STAT_ES_ERROR." & Chr(13) & Chr(10)
-                        GoTo 1
+                        rez = False : GoTo 1
                 End Select
 
             Catch ex As Exception
                 MsgError("Ошибка при добавлении/коррекции сведений о статистической форме. Обработка файла " & sNFILE_ESSF & Chr(13) & Chr(10) & ex.ToString, Me.Text)
                 strBAD = strBAD & " " & "".PadLeft(iKolvoPribel) & " I Ошибка при добавлении/коррекции сведений о статистической форме." & Chr(13) & Chr(10)
-                GoTo 1
+                rez = False : GoTo 1
             Finally
                 gConString.Close()
             End Try
@@ -710,6 +710,7 @@ Partial Public Class FrmSTAT_ES
                 cmd.CommandTimeout = gCommandTimeout
 
                 cmd.Connection.Open()
+                Try
 
                 cmd.CommandText = "STAT_G10_DELETE"
                 With cmd.Parameters
@@ -769,7 +770,9 @@ Partial Public Class FrmSTAT_ES
                         Next
                     End With
                 End If
+                Finally
                 cmd.Connection.Close()
+                End Try
             End If
 
             'конец
