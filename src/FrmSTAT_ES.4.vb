@@ -109,6 +109,7 @@ Partial Public Class FrmSTAT_ES
             File.SetCreationTime(FullFileNamekvit, DateKvit)
         Catch ex As Exception
             Try
+                fsw.Close()
                 Kill(FullFileNamekvit)
             Catch ex1 As Exception
 
@@ -322,6 +323,7 @@ Partial Public Class FrmSTAT_ES
             End If
         Catch e As Exception
             MsgError("Ошибка чтения информации из таблицы PS." & vbNewLine & e.ToString, "Сообщение об ошибке")
+            PSExistAndOpen = 29
         Finally
             gConString.Close()
         End Try
