@@ -130,7 +130,7 @@ Public Class FrmSTAT_KVIT_UNLOAD
         End If
 
 
-        If Count > 0 Then
+        If Count > 0 And Not BCCAS.Current.User.IsAUDIT Then
             btnRun.Enabled = True
         Else
             btnRun.Enabled = False
@@ -401,14 +401,15 @@ Public Class FrmSTAT_KVIT_UNLOAD
         ' UBound is 2 and cb is 3.
         Dim cb As Long = UBound(b) + 1 ' длина содержимого
 
-        Dim fs As FileStream = New FileStream(strPathToKVIT + KVIT_FILENAME, FileMode.OpenOrCreate, FileAccess.Write)
+        Dim fs As FileStream = Nothing
         Try
+            fs = New FileStream(strPathToKVIT + KVIT_FILENAME, FileMode.Create, FileAccess.Write)
             fs.Write(b, 0, cb)
-        Catch ex As IO.IOException
+        Catch ex As Exception
             MsgError("Ошибка при записи файла на диск. " + vbNewLine + ex.Message + vbNewLine + ex.Source.ToString, "Сообщение об ошибке")
             Exit Sub
         Finally
-            fs.Close()
+            If fs IsNot Nothing Then fs.Close()
         End Try
         listFiles.Add(KVIT_FILENAME)
 
