@@ -396,10 +396,11 @@ Public Class FrmMDI_UPOLNOM_B
         Dim menuPoint As Point = Table.PointToClient(DocumentsContextMenu.Location)
         Dim hti As DataGridView.HitTestInfo = Table.HitTest(menuPoint.X, menuPoint.Y)
 
-        ' The copy item appears only for a click on a real cell, with a text cell current and a
+        ' The copy item appears only for a click on a real cell, a text cell with a
         ' non-blank value. Image columns such as PR_CLOSE and BLOCK never offer it.
-        If hti.ColumnIndex >= 0 AndAlso hti.RowIndex >= 0 AndAlso Table.RowCount > 0 AndAlso TypeOf (Table.CurrentCell) Is DataGridViewTextBoxCell AndAlso Not String.IsNullOrWhiteSpace(Table.CurrentCell.FormattedValue) Then
-            Dim cellFormattedValue As String = Table.CurrentCell.FormattedValue.ToString()
+        Dim hitCell As DataGridViewCell = If(hti.ColumnIndex >= 0 AndAlso hti.RowIndex >= 0, Table.Rows(hti.RowIndex).Cells(hti.ColumnIndex), Nothing)
+        If hitCell IsNot Nothing AndAlso Table.RowCount > 0 AndAlso TypeOf (hitCell) Is DataGridViewTextBoxCell AndAlso Not String.IsNullOrWhiteSpace(hitCell.FormattedValue) Then
+            Dim cellFormattedValue As String = hitCell.FormattedValue.ToString()
 
             ' The caption is cut to 50 characters. A 70-character value shows its first 50
             ' characters followed by " ... ".
