@@ -25,6 +25,7 @@ Partial Public Class FrmRaspOplataSPR_CONFIRM
     ''' no suffix.
     ''' </summary>
     Dim intTYPE_Oplata As Integer = 0
+    Dim blnRaspImpossible As Boolean = False
 
     ''' <summary>
     ''' Only the ids are stored here; data loads in the Load handler.
@@ -218,6 +219,7 @@ Partial Public Class FrmRaspOplataSPR_CONFIRM
             If IsDBNull(ds.Tables(0).Rows(0)("DIRECTION")) Then
                 strDIRECTION = ""
                 MsgError("В Платёже не указано направление. Распределение невозможно.", Me.Text)
+                blnRaspImpossible = True
                 btnAutoRasp.Enabled = False
                 btnHandRasp.Enabled = False
                 TxtSumRasp.Enabled = False
@@ -230,6 +232,7 @@ Partial Public Class FrmRaspOplataSPR_CONFIRM
             If IsDBNull(ds.Tables(0).Rows(0)("KODOP")) Then
                 strKODOP = ""
                 MsgError("В Платёже не указан код валютной операции. Распределение невозможно.", Me.Text)
+                blnRaspImpossible = True
                 btnAutoRasp.Enabled = False
                 btnHandRasp.Enabled = False
                 TxtSumRasp.Enabled = False
@@ -288,7 +291,7 @@ Partial Public Class FrmRaspOplataSPR_CONFIRM
     Private Sub SetEnblBtns()
         ' Allocation controls are enabled only when unallocated documents exist and the payment
         ' remainder is above zero. Cancel controls need at least one allocated row.
-        If GridsNotRaspRowCount <= 0 OrElse TxtRasp_SUMK_Ostatok.Text.Trim.Length = 0 OrElse CDbl(TxtRasp_SUMK_Ostatok.Text.Trim) <= 0 Then
+        If blnRaspImpossible OrElse GridsNotRaspRowCount <= 0 OrElse TxtRasp_SUMK_Ostatok.Text.Trim.Length = 0 OrElse CDbl(TxtRasp_SUMK_Ostatok.Text.Trim) <= 0 Then
             btnAutoRasp.Enabled = False
             btnHandRasp.Enabled = False
             TxtSumRasp.Enabled = False
