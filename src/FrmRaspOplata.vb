@@ -99,6 +99,7 @@ Public Class FrmRaspOplata
         ' The dialog is modal. The grid is reloaded afterwards whatever the result, so the
         ' distributed and remaining sums stay current.
         frmRaspOplSPR_CONFIRM.ShowDialog()
+        frmRaspOplSPR_CONFIRM.Dispose()
 
         FillGrid()
     End Sub
@@ -110,6 +111,7 @@ Public Class FrmRaspOplata
 
         Dim frmRaspOpl As New FrmRaspOplataOplata(residentId, oplId)
         frmRaspOpl.ShowDialog()
+        frmRaspOpl.Dispose()
 
         FillGrid()
     End Sub
@@ -325,6 +327,7 @@ Public Class FrmRaspOplata
 
         Dim frmRaspOplSPR_CONFIRM As New FrmRaspOplataSPR_CONFIRM(residentId, oplId)
         frmRaspOplSPR_CONFIRM.ShowDialog()
+        frmRaspOplSPR_CONFIRM.Dispose()
 
         FillGrid()
     End Sub
@@ -335,6 +338,7 @@ Public Class FrmRaspOplata
 
         Dim frmRaspOpl As New FrmRaspOplataOplata(residentId, oplId)
         frmRaspOpl.ShowDialog()
+        frmRaspOpl.Dispose()
 
         FillGrid()
     End Sub

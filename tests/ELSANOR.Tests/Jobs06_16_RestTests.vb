@@ -20,7 +20,7 @@ Public Class Jobs06_16_RestTests
                             "@DIRECTION", "2", "@KODOP", "21100", "@D_REFER", New Date(2026, 2, 10), "@VALK", "840", "@SUMK", 200D)
         Dim main = MainWindow()
         Try
-            Dim distributed As DataGridViewRow = Nothing
+            Dim distributed As Dictionary(Of String, Object) = Nothing
             Dim left As String = Nothing
             Using answers = New ModalAnswers()
                 answers.Answer(Of FrmRaspOplata)(
@@ -37,7 +37,7 @@ Public Class Jobs06_16_RestTests
                         Run(f, "btnHandRasp_Click")
                         f.TxtSumRasp.Text = "200,00"
                         Run(f, "btnHandRasp_Click")
-                        distributed = f.gridHand.Rows.Cast(Of DataGridViewRow).Single()
+                        distributed = f.gridHand.Rows.Cast(Of DataGridViewRow).Single().Cells.Cast(Of DataGridViewCell).ToDictionary(Function(c) c.OwningColumn.Name, Function(c) c.Value)
                         left = f.TxtRasp_SUMK_Ostatok.Text
                     End Sub)
                 Run(main, "mnuRaspredOplata_Click")
@@ -45,9 +45,9 @@ Public Class Jobs06_16_RestTests
                 Assert.Contains("не может быть больше остатка на возврате", answers.Texts(0))
                 Assert.Contains("Распределение выполнено успешно.", answers.Texts(1))
             End Using
-            Assert.Equal(ids(2), CInt(distributed.Cells("H_OPL_ID").Value))
-            Assert.Equal(200D, CDec(distributed.Cells("H_SUM_RASPR_THIS_VOZV").Value))
-            Assert.Equal(300D, CDec(distributed.Cells("H_SUM_OST").Value))
+            Assert.Equal(ids(2), CInt(distributed("H_OPL_ID")))
+            Assert.Equal(200D, CDec(distributed("H_SUM_RASPR_THIS_VOZV")))
+            Assert.Equal(300D, CDec(distributed("H_SUM_OST")))
             Assert.Equal(0D, CDec(left))
         Finally
             CloseMainWindow()
