@@ -280,6 +280,7 @@ Partial Public Class FrmUK_Contract
         ' The list form gets this form's name in NameFormFrom.
         frm.NameFormFrom = Me.Name
         CheckViolations = frm.ShowDialog()
+        frm.Dispose()
 
       End If
 
