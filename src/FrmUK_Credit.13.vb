@@ -247,6 +247,7 @@ Partial Public Class FrmUK_Credit
 
                 Dim frm As New FrmListViolations_PS With {.NameFormFrom = Me.Name}
                 CheckViolations = frm.ShowDialog()
+                frm.Dispose()
             End If
 
         Catch ex As Exception
