@@ -722,6 +722,7 @@ Public Class FrmUK_Pereof
                 Dim frm As New FrmListViolations_PS()
                 frm.NameFormFrom = Me.Name
                 iDialogResult = CInt(frm.ShowDialog())
+                frm.Dispose()
 
                 ' Flags are copied only to a parent whose name matches FrmUK_Contract or
                 ' FrmUK_Credit, compared without regard to case. Any other parent receives none.
