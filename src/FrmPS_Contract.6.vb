@@ -270,6 +270,7 @@ Partial Public Class FrmPS_Contract
                 Dim frmLV As New FrmListViolations
                 frmLV.NameFormFrom = "PS_CONTRACT"
                 RetCode = frmLV.ShowDialog
+                frmLV.Dispose()
             End If
 
         Catch ex As Exception
