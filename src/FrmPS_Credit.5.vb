@@ -86,6 +86,7 @@ Partial Public Class FrmPS_Credit
                 Dim _FrmListViolations As New FrmListViolations
                 _FrmListViolations.NameFormFrom = "PS_CREDIT"
                 iRet = _FrmListViolations.ShowDialog()
+                _FrmListViolations.Dispose()
             End If
 
         Catch exp As Exception
