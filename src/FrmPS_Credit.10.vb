@@ -382,8 +382,8 @@ Partial Public Class FrmPS_Credit
             Check_Razr = False
         Else
             Try
-                ' Text that CDbl cannot convert returns False without a message. Zero and negative
-                ' amounts are rejected with a message.
+                ' Text that CDbl cannot convert, zero and negative amounts are rejected with a
+                ' message.
                 If CDbl(tbSUM_RAZR.Text) <= 0 Then
                     Beep()
                     MsgBox("Некорректное значение суммы.", MsgBoxStyle.Exclamation, Me.Text)
@@ -393,6 +393,10 @@ Partial Public Class FrmPS_Credit
                     Exit Function
                 End If
             Catch ex As Exception
+                Beep()
+                MsgBox("Некорректное значение суммы.", MsgBoxStyle.Exclamation, Me.Text)
+                TabPS_Credit.SelectedTab = TabRazreshenia
+                tbSUM_RAZR.Focus()
                 Check_Razr = False
                 Exit Function
             End Try
