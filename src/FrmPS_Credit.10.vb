@@ -135,7 +135,7 @@ Partial Public Class FrmPS_Credit
                 Try
                     ' CDbl follows the current culture's decimal separator. With a comma
                     ' separator, "1,5" gives 1.5. Text it cannot convert goes to the Catch and
-                    ' returns False with no message.
+                    ' returns False with a message.
                     If CDbl(tbSUMPZaim.Text) <= 0 Then
                         Beep()
                         MsgBox("Некорректное значение суммы займа.", MsgBoxStyle.Exclamation, Me.Text)
@@ -144,6 +144,9 @@ Partial Public Class FrmPS_Credit
                         Exit Function
                     End If
                 Catch ex As Exception
+                    Beep()
+                    MsgBox("Некорректное значение суммы займа.", MsgBoxStyle.Exclamation, Me.Text)
+                    tbSUMPZaim.Focus()
                     Check_ZAIM = False
                     Exit Function
                 End Try
@@ -158,6 +161,9 @@ Partial Public Class FrmPS_Credit
                         Exit Function
                     End If
                 Catch ex As Exception
+                    Beep()
+                    MsgBox("Некорректное значение доли в общей сумме кредита (займа).", MsgBoxStyle.Exclamation, Me.Text)
+                    tbSUM_PROCZaim.Focus()
                     Check_ZAIM = False
                     Exit Function
                 End Try
@@ -382,8 +388,8 @@ Partial Public Class FrmPS_Credit
             Check_Razr = False
         Else
             Try
-                ' Text that CDbl cannot convert, zero and negative amounts are rejected with a
-                ' message.
+                ' Text that CDbl cannot convert returns False with a message. Zero and negative
+                ' amounts are rejected with a message.
                 If CDbl(tbSUM_RAZR.Text) <= 0 Then
                     Beep()
                     MsgBox("Некорректное значение суммы.", MsgBoxStyle.Exclamation, Me.Text)
