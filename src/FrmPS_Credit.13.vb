@@ -212,12 +212,13 @@ Partial Public Class FrmPS_Credit
     End Sub
 
     Private Sub btnTransh_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles btnTransh.KeyDown
-        ' Enter opens the tranche window with Show, so this form stays usable and each Enter press
-        ' creates another window. A click uses ShowDialog instead.
+        ' Enter opens the tranche window modally, like a click.
         If e.KeyValue = Keys.Enter Then
-            Dim frmTransh As FrmTRANSH
-            frmTransh = New FrmTRANSH(_resident_id, _ps_id, PrReadOnly, False)
-            frmTransh.Show()
+            e.Handled = True
+            e.SuppressKeyPress = True
+            Using frmTransh As New FrmTRANSH(_resident_id, _ps_id, PrReadOnly, False)
+                frmTransh.ShowDialog()
+            End Using
         End If
     End Sub
 
@@ -629,9 +630,9 @@ Partial Public Class FrmPS_Credit
     ''' Opened modally, so this form waits until the tranche window closes.
     ''' </summary>
     Private Sub btnTransh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTransh.Click
-        Dim frmTransh As FrmTRANSH
-        frmTransh = New FrmTRANSH(_resident_id, _ps_id, PrReadOnly, False)
-        frmTransh.ShowDialog()
+        Using frmTransh As New FrmTRANSH(_resident_id, _ps_id, PrReadOnly, False)
+            frmTransh.ShowDialog()
+        End Using
     End Sub
 
     ''' <summary>
