@@ -332,6 +332,7 @@ Partial Public Class FrmPS_Credit
         ' The last reissue is reread after the dialog closes.
         FrmPS_MOD.D_PS = Me.tbD_PS.Text.Trim
         frmPsMod.ShowDialog()
+        frmPsMod.Dispose()
         Read_Last_Pereof_PS()
     End Sub
 
@@ -376,6 +377,7 @@ Partial Public Class FrmPS_Credit
                 Read_DOGOVOR()
             End If
         End If
+        frmDogSelect.Dispose()
     End Sub
 
     Private Sub PrepareForAddDOGOVOR()
