@@ -590,9 +590,9 @@ Public Class FrmPrintImage
             ' Leaves before the L0 handler when every write has succeeded.
             Exit Sub
 L0:
-            On Error GoTo 0
 
             Message.Error("Ошибка записи информации в файл " & vbNewLine & gBCCASSETFileName & vbNewLine & Err.Description, Me.Text)
+            On Error GoTo 0
 
         End If
 
