@@ -303,11 +303,10 @@ Public Class FrmTuner321P
             ' Leaving here stops a successful save from running on into the error handler.
             Exit Sub
 ErrH:
-            ' The handler is switched off first, so an error while reporting cannot jump back
-            ' here.
-            On Error GoTo 0
             Beep()
             MsgBox("Ошибка записи информации в файл " & vbNewLine & gBCCASSETFileName & vbNewLine & Err.Description, MsgBoxStyle.Exclamation, "Сообщение об ошибке")
+            ' The handler is switched off after the message, which needs the error's description.
+            On Error GoTo 0
         End If
 
     End Sub
