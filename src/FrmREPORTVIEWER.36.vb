@@ -213,10 +213,10 @@ Partial Public Class FrmReportViewer
 
         ' Each value is wrapped in single quotes to form a Crystal string literal. A value that
         ' contains an apostrophe ends the literal early.
-        objMOTCHET.DataDefinition.FormulaFields("txtNameBank").Text = "'" & Common.gBankName.ToString.Trim & "'"
-        objMOTCHET.DataDefinition.FormulaFields("txtNameBankS").Text = "'" & Common.gBankName_S.ToString.Trim & "'"
-        objMOTCHET.DataDefinition.FormulaFields("txtNameBankB").Text = "'" & Common.gBankName_B.ToString.Trim & "'"
-        objMOTCHET.DataDefinition.FormulaFields("txtAddrBank").Text = "'" & Common.gBankPostAdres.ToString.Trim & "'"
+        objMOTCHET.DataDefinition.FormulaFields("txtNameBank").Text = "'" & Common.gBankName.ToString.Trim.Replace("'", "''") & "'"
+        objMOTCHET.DataDefinition.FormulaFields("txtNameBankS").Text = "'" & Common.gBankName_S.ToString.Trim.Replace("'", "''") & "'"
+        objMOTCHET.DataDefinition.FormulaFields("txtNameBankB").Text = "'" & Common.gBankName_B.ToString.Trim.Replace("'", "''") & "'"
+        objMOTCHET.DataDefinition.FormulaFields("txtAddrBank").Text = "'" & Common.gBankPostAdres.ToString.Trim.Replace("'", "''") & "'"
         objMOTCHET.DataDefinition.FormulaFields("txtOKATO").Text = "'" & Common.gBankOKATO.ToString.Trim & "'"
         objMOTCHET.DataDefinition.FormulaFields("txtOKPO").Text = "'" & Common.gBankOKPO.ToString.Trim & "'"
         objMOTCHET.DataDefinition.FormulaFields("txtOGRN").Text = "'" & Common.gBankOGRN.ToString.Trim & "'"
@@ -342,7 +342,7 @@ Partial Public Class FrmReportViewer
                 sBankName = Common.gBankName.ToString.Trim
             End If
 
-            objMOTCHET.DataDefinition.FormulaFields("txtNameBankS").Text = "'" & sBankName & "'"
+            objMOTCHET.DataDefinition.FormulaFields("txtNameBankS").Text = "'" & sBankName.Replace("'", "''") & "'"
         End If
 
         ' The included-banks field exists only in layouts from 01.01.2012.
@@ -350,8 +350,8 @@ Partial Public Class FrmReportViewer
             objMOTCHET.DataDefinition.FormulaFields("txtBanksIncludeCount").Text = "'" & Frm402.BanksIncludeCount & "'"
         End If
 
-        objMOTCHET.DataDefinition.FormulaFields("txtNameBank").Text = "'" & Common.gBankName.ToString.Trim & "'"
-        objMOTCHET.DataDefinition.FormulaFields("txtAddrBank").Text = "'" & Common.gBankPostAdres.ToString.Trim & "'"
+        objMOTCHET.DataDefinition.FormulaFields("txtNameBank").Text = "'" & Common.gBankName.ToString.Trim.Replace("'", "''") & "'"
+        objMOTCHET.DataDefinition.FormulaFields("txtAddrBank").Text = "'" & Common.gBankPostAdres.ToString.Trim.Replace("'", "''") & "'"
         objMOTCHET.DataDefinition.FormulaFields("txtOKATO").Text = "'" & Common.gBankOKATO.ToString.Trim & "'"
         objMOTCHET.DataDefinition.FormulaFields("txtOKPO").Text = "'" & Common.gBankOKPO.ToString.Trim & "'"
         objMOTCHET.DataDefinition.FormulaFields("txtOGRN").Text = "'" & Common.gBankOGRN.ToString.Trim & "'"
