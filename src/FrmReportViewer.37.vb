@@ -111,15 +111,15 @@ Partial Public Class FrmReportViewer
         If gBankName_B.Trim.Length > 0 Then
             ' Formula field text is wrapped in single quotes so that Crystal reads the value
             ' as a string literal.
-            Report.DataDefinition.FormulaFields("txtNameBankS").Text = "'" & gBankName_B.ToString.Trim & "'"
+            Report.DataDefinition.FormulaFields("txtNameBankS").Text = "'" & gBankName_B.ToString.Trim.Replace("'", "''") & "'"
         ElseIf gBankName_S.Trim.Length > 0 Then
-            Report.DataDefinition.FormulaFields("txtNameBankS").Text = "'" & gBankName_S.ToString.Trim & "'"
+            Report.DataDefinition.FormulaFields("txtNameBankS").Text = "'" & gBankName_S.ToString.Trim.Replace("'", "''") & "'"
         Else
-            Report.DataDefinition.FormulaFields("txtNameBankS").Text = "'" & gBankName.ToString.Trim & "'"
+            Report.DataDefinition.FormulaFields("txtNameBankS").Text = "'" & gBankName.ToString.Trim.Replace("'", "''") & "'"
         End If
 
 
-        Report.DataDefinition.FormulaFields("txtAddrBank").Text = "'" & gBankPostAdres.ToString.Trim & "'"
+        Report.DataDefinition.FormulaFields("txtAddrBank").Text = "'" & gBankPostAdres.ToString.Trim.Replace("'", "''") & "'"
         Report.DataDefinition.FormulaFields("txtOKATO").Text = "'" & gBankOKATO.ToString.Trim & "'"
         Report.DataDefinition.FormulaFields("txtOKPO").Text = "'" & gBankOKPO.ToString.Trim & "'"
         Report.DataDefinition.FormulaFields("txtOGRN").Text = "'" & gBankOGRN.ToString.Trim & "'"
