@@ -278,7 +278,7 @@ Partial Public Class FrmReportViewer
 
         ' The text is wrapped in single quotes to form a Crystal string literal. A blank group
         ' name gives '', which leaves the header line empty.
-        rpt.DataDefinition.FormulaFields("Descr_Flags").Text = "'" & IIf(String.IsNullOrWhiteSpace(pGroupsName), "", "Группа Клиентов Банка - " & pGroupsName) & "'"
+        rpt.DataDefinition.FormulaFields("Descr_Flags").Text = "'" & IIf(String.IsNullOrWhiteSpace(pGroupsName), "", "Группа Клиентов Банка - " & pGroupsName.Replace("'", "''")) & "'"
 
         Select Case TypePrint
             Case 0
