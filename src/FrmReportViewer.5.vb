@@ -230,6 +230,7 @@ Partial Public Class FrmReportViewer
                     BCCAS.Message.Error("Произошла ошибка при сохранении печатной формы ВБК по кредитному договору (138-И с учетом 3438-У)." & Chr(13) & _
                         Chr(10) & "Не удалось сформировать файл: " & Chr(13) & Chr(10) & FileName & expFormat & Chr(13) & Chr(10) & _
                         "Возможно, файл открыт другой программой.", ex1, "Отчет " & Report.ResourceName)
+                    Report.Dispose()
                 End Try
         End Select
 
