@@ -335,6 +335,7 @@ Partial Public Class FrmReportViewer
                     "Не удалось сформировать файл: " & vbNewLine &
                     FileName & sExt & vbNewLine &
                     "Возможно, файл открыт другой программой.", ex, "Отчет " & oRpt.ResourceName)
+                    oRpt.Dispose()
                 End Try
         End Select
 
