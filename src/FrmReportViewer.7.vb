@@ -283,6 +283,7 @@ Partial Public Class FrmReportViewer
                     Message.Error("Произошла ошибка при сохранении печатной формы ВБК по кредитному договору (117-И)." & vbNewLine & _
                        "Не удалось сформировать файл: " & vbNewLine & FileName & sFileExt & vbNewLine & _
                        "Возможно, файл открыт другой программой.", ex, "Отчет " + oRpt.ResourceName)
+                    oRpt.Dispose()
                 End Try
         End Select
 
