@@ -371,6 +371,7 @@ Partial Public Class FrmReportViewer
                 Catch ex As Exception
                     Message.Error("Произошла ошибка при сохранении печатной формы ВБК по контракту (181-И)." & vbCrLf & "Не удалось сформировать файл: " & vbCrLf & _
                     FileName & s_ext & vbCrLf & "Возможно, файл открыт другой программой.", ex, "Отчет " & rpt.ResourceName)
+                    rpt.Dispose()
                 End Try
 
         End Select
