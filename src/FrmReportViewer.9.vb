@@ -322,11 +322,12 @@ Partial Public Class FrmReportViewer
                     ' FileName is given without an extension, and the extension chosen above is
                     ' appended.
                     rpt181I_6062.ExportToDisk(format_num, FileName + Ext)
-                    ' The report is disposed only after a successful export. On failure it stays
-                    ' alive, so the message below can still read ResourceName.
+                    ' On a failed export the report is disposed only after the message below has
+                    ' read its ResourceName.
                     rpt181I_6062.Dispose()
                 Catch EX As Exception
                     Message.Error("Произошла ошибка при сохранении печатной формы ВБК по контракту (181-И)." & ControlChars.NewLine & "Не удалось сформировать файл: " & ControlChars.NewLine & FileName + Ext & ControlChars.NewLine & "Возможно, файл открыт другой программой.", EX, "Отчет " & rpt181I_6062.ResourceName)
+                    rpt181I_6062.Dispose()
                 End Try
 
         End Select
