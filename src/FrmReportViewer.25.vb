@@ -76,6 +76,7 @@ Partial Public Class FrmReportViewer
           rpt.Dispose()
         Catch ex As Exception
           BCCAS.Message.Error("Произошла ошибка при сохранении отчета """ & "Список ПД, введённых более одного раза" & """." & vbNewLine & "Не удалось сформировать файл: " & vbNewLine & FileName & FileExt & vbNewLine & "Возможно, файл открыт другой программой.", ex, "Отчет " & rpt.ResourceName)
+          rpt.Dispose()
         End Try
     End Select
   End Sub
@@ -238,6 +239,7 @@ Partial Public Class FrmReportViewer
           rpt.Dispose()
         Catch ex As Exception
           BCCAS.Message.Error("Произошла ошибка при формировании печатной формы СПД (181-И)." & vbNewLine & "Не удалось сформировать файл: " & vbNewLine & FileName & FileExt & vbNewLine & "Возможно, файл открыт другой программой.", ex, "Отчет " & rpt.ResourceName)
+          rpt.Dispose()
         End Try
     End Select
   End Sub
@@ -381,6 +383,7 @@ Partial Public Class FrmReportViewer
           rpt.Dispose()
         Catch ex As Exception
           BCCAS.Message.Error("Произошла ошибка при формировании печатной формы СПД." & vbNewLine & "Не удалось сформировать файл: " & vbNewLine & FileName & FileExt & vbNewLine & "Возможно, файл открыт другой программой.", ex, "Отчет " & rpt.ResourceName)
+          rpt.Dispose()
         End Try
     End Select
 
