@@ -340,9 +340,10 @@ Partial Public Class FrmReportViewer
                     Report.ExportToDisk(ExportFormatTypeN, FileName & ExportFileExt)
                     Report.Dispose()
                 Catch ex As Exception
-                    ' On failure the report is not disposed. The message shows the full file name
-                    ' and the report's resource name.
+                    ' On failure the report is disposed after the message, which shows the full file
+                    ' name and the report's resource name.
                     BCCAS.Message.Error("Произошла ошибка при сохранении печатной формы ВБК по кредитному договору (181-И с учетом 4855-У)." & ControlChars.NewLine & "Не удалось сформировать файл: " & ControlChars.NewLine & FileName & ExportFileExt & ControlChars.NewLine & "Возможно, файл открыт другой программой.", ex, "Отчет " & Report.ResourceName)
+                    Report.Dispose()
                 End Try
 
         End Select
