@@ -246,6 +246,7 @@ Partial Public Class FrmReportViewer
                     BCCAS.Message.Error("Произошла ошибка при сохранении печатной формы ВБК по контракту (181-И)." & vbCrLf & _
                                   "Не удалось сформировать файл: " & vbCrLf & FileName & Ext & vbCrLf & _
                                   "Возможно, файл открыт другой программой.", ex, "Отчет " & Rpt.ResourceName)
+                    Rpt.Dispose()
                 End Try
         End Select
     End Sub
