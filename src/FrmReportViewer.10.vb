@@ -290,8 +290,11 @@ Partial Public Class FrmReportViewer
             Case 1
                 ' This prints collated copies of pages 1 to 9999, which covers the whole record in
                 ' practice.
-                Rpt.PrintToPrinter(Copies, True, 1, 9999)
-                Rpt.Dispose()
+                Try
+                    Rpt.PrintToPrinter(Copies, True, 1, 9999)
+                Finally
+                    Rpt.Dispose()
+                End Try
             Case 2
                 Dim ExportExt As String
                 Dim ExportTypeFormat As ExportFormatType
