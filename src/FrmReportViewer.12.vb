@@ -234,8 +234,11 @@ Partial Public Class FrmReportViewer
             Case 1
                 ' Prints collated copies of pages 1 through 9999, which in practice means every
                 ' page.
-                report.PrintToPrinter(Copies, True, 1, 9999)
-                report.Dispose()
+                Try
+                    report.PrintToPrinter(Copies, True, 1, 9999)
+                Finally
+                    report.Dispose()
+                End Try
             Case 2
                 Dim ext As String, fformat As Integer
 
