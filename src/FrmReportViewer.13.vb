@@ -265,8 +265,11 @@ Partial Public Class FrmReportViewer
                 Viewer.ReportSource = myRpt
             Case 1
                 ' Prints pages 1 through 9999, collated, in the requested number of copies.
-                myRpt.PrintToPrinter(Copies, True, 1, 9999)
-                myRpt.Dispose()
+                Try
+                    myRpt.PrintToPrinter(Copies, True, 1, 9999)
+                Finally
+                    myRpt.Dispose()
+                End Try
             Case 2
                 Dim ext As String, i As Integer
                 Select Case ExportFormat.ToUpper()
