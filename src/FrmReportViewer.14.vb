@@ -229,8 +229,11 @@ Partial Public Class FrmReportViewer
             Case 1 ' Печать
                 ' Copies are collated, and pages 1 to 9999 are requested so that every page up to
                 ' that count is printed.
-                cryVBK.PrintToPrinter(Copies, True, 1, 9999)
-                cryVBK.Dispose()
+                Try
+                    cryVBK.PrintToPrinter(Copies, True, 1, 9999)
+                Finally
+                    cryVBK.Dispose()
+                End Try
             Case 2 'Экспорт
                 Dim strExt As String
                 Dim intFileType As Integer
