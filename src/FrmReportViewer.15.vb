@@ -197,8 +197,11 @@ Partial Public Class FrmReportViewer
             Case 1
                 ' The call prints the requested number of copies, collated, from page 1 to page
                 ' 9999, which covers the whole statement.
-                rpt.PrintToPrinter(Copies, True, 1, 9999)
-                rpt.Dispose()
+                Try
+                    rpt.PrintToPrinter(Copies, True, 1, 9999)
+                Finally
+                    rpt.Dispose()
+                End Try
             Case 2
                 Dim sExt As String
                 Dim exportType As ExportFormatType
