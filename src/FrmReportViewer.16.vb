@@ -349,8 +349,11 @@ Print_VBK_CONTRAKT_117I:
                             _reportDocument.RecordSelectionFormula = Viewer.SelectionFormula
                             ' The arguments are copies, collated, first page 1 and last page 9999.
                             ' In effect this prints all pages of any sheet under 9999 pages.
-                            _reportDocument.PrintToPrinter(Copies, True, 1, 9999)
-                            _reportDocument.Dispose()
+                            Try
+                                _reportDocument.PrintToPrinter(Copies, True, 1, 9999)
+                            Finally
+                                _reportDocument.Dispose()
+                            End Try
                         Case 2  'Экспорт
                             Dim Ext As String
                             Dim ExportType As System.Int32
