@@ -292,10 +292,13 @@ Partial Public Class FrmReportViewer
             Case 1
                 ' Prints collated copies of pages 1 to 9999, which covers the whole report for any
                 ' realistic length. Copies defaults to 1.
-                Report.PrintToPrinter(Copies, True, 1, 9999)
-                ' The report is disposed only when it is printed or exported. In case 0 the viewer
-                ' still holds it.
-                Report.Dispose()
+                Try
+                    Report.PrintToPrinter(Copies, True, 1, 9999)
+                Finally
+                    ' The report is disposed only when it is printed or exported. In case 0 the viewer
+                    ' still holds it.
+                    Report.Dispose()
+                End Try
             Case 2
                 ' Определение формата файла
                 Dim FileExt As String
