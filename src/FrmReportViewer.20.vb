@@ -148,9 +148,12 @@ Partial Public Class FrmReportViewer
             ' longer reports are cut at that page.
             Case 1
                 ' Вывод на ПРИНТЕР //
-                rpt_MAIN.PrintToPrinter(Copies, True, 1, 9999)
-                ' After printing, the report is no longer referenced, so it is released at once.
-                rpt_MAIN.Dispose()
+                Try
+                    rpt_MAIN.PrintToPrinter(Copies, True, 1, 9999)
+                Finally
+                    ' After printing, the report is no longer referenced, so it is released at once.
+                    rpt_MAIN.Dispose()
+                End Try
 
             ' EXPORT starts empty, and each format branch sets both the extension and the export
             ' type.
@@ -356,8 +359,11 @@ Partial Public Class FrmReportViewer
 
             Case 1
                 ' Вывод на ПРИНТЕР //
-                rpt_MAIN.PrintToPrinter(Copies, True, 1, 9999)
-                rpt_MAIN.Dispose()
+                Try
+                    rpt_MAIN.PrintToPrinter(Copies, True, 1, 9999)
+                Finally
+                    rpt_MAIN.Dispose()
+                End Try
 
             Case 2
                 Dim EXPORT As String = ""
@@ -521,8 +527,11 @@ Partial Public Class FrmReportViewer
             ' Printing covers pages 1 to 9999 with collation, then releases the report.
             Case 1
                 ' Вывод на ПРИНТЕР //
-                rpt_MAIN.PrintToPrinter(Copies, True, 1, 9999)
-                rpt_MAIN.Dispose()
+                Try
+                    rpt_MAIN.PrintToPrinter(Copies, True, 1, 9999)
+                Finally
+                    rpt_MAIN.Dispose()
+                End Try
 
             Case 2
                 Dim EXPORT As String = ""
