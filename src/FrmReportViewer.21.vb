@@ -135,10 +135,13 @@ Partial Public Class FrmReportViewer
             Case 1
                 ' Prints one copy, collated, pages 1 through 9999. That amounts to the whole
                 ' report unless it is longer than 9999 pages.
-                CrpObj.PrintToPrinter(1, True, 1, 9999)
-                ' Only the printed report is disposed here. The preview branch keeps CrpObj alive
-                ' because the viewer still renders it.
-                CrpObj.Dispose()
+                Try
+                    CrpObj.PrintToPrinter(1, True, 1, 9999)
+                Finally
+                    ' Only the printed report is disposed here. The preview branch keeps CrpObj alive
+                    ' because the viewer still renders it.
+                    CrpObj.Dispose()
+                End Try
         End Select
 
     End Sub
@@ -202,8 +205,11 @@ Partial Public Class FrmReportViewer
             Case 0
                 Viewer.ReportSource = CrpObj
             Case 1
-                CrpObj.PrintToPrinter(1, True, 1, 9999)
-                CrpObj.Dispose()
+                Try
+                    CrpObj.PrintToPrinter(1, True, 1, 9999)
+                Finally
+                    CrpObj.Dispose()
+                End Try
         End Select
     End Sub
 
@@ -256,8 +262,11 @@ Partial Public Class FrmReportViewer
             Case 0
                 Viewer.ReportSource = CrpObj
             Case 1
-                CrpObj.PrintToPrinter(1, True, 1, 9999)
-                CrpObj.Dispose()
+                Try
+                    CrpObj.PrintToPrinter(1, True, 1, 9999)
+                Finally
+                    CrpObj.Dispose()
+                End Try
         End Select
     End Sub
 
@@ -311,8 +320,11 @@ Partial Public Class FrmReportViewer
             Case 0
                 Viewer.ReportSource = CrpObj
             Case 1
-                CrpObj.PrintToPrinter(1, True, 1, 9999)
-                CrpObj.Dispose()
+                Try
+                    CrpObj.PrintToPrinter(1, True, 1, 9999)
+                Finally
+                    CrpObj.Dispose()
+                End Try
         End Select
     End Sub
 
@@ -366,8 +378,11 @@ Partial Public Class FrmReportViewer
             Case 0
                 Viewer.ReportSource = CrpObj
             Case 1
-                CrpObj.PrintToPrinter(1, True, 1, 9999)
-                CrpObj.Dispose()
+                Try
+                    CrpObj.PrintToPrinter(1, True, 1, 9999)
+                Finally
+                    CrpObj.Dispose()
+                End Try
         End Select
     End Sub
 
