@@ -108,8 +108,11 @@ Partial Public Class FrmReportViewer : Inherits System.Windows.Forms.Form
                 Viewer.ReportSource = Report
             Case 1
                 ' One copy, collated, pages 1 through 9999.
-                Report.PrintToPrinter(1, True, 1, 9999)
-                Report.Dispose()
+                Try
+                    Report.PrintToPrinter(1, True, 1, 9999)
+                Finally
+                    Report.Dispose()
+                End Try
         End Select
     End Sub
 
@@ -230,8 +233,11 @@ Partial Public Class FrmReportViewer : Inherits System.Windows.Forms.Form
             Case 0
                 Viewer.ReportSource = Report
             Case 1
-                Report.PrintToPrinter(1, True, 1, 9999)
-                Report.Dispose()
+                Try
+                    Report.PrintToPrinter(1, True, 1, 9999)
+                Finally
+                    Report.Dispose()
+                End Try
         End Select
     End Sub
 
@@ -292,8 +298,11 @@ Partial Public Class FrmReportViewer : Inherits System.Windows.Forms.Form
             Case 0
                 Viewer.ReportSource = Report
             Case 1
-                Report.PrintToPrinter(1, True, 1, 9999)
-                Report.Dispose()
+                Try
+                    Report.PrintToPrinter(1, True, 1, 9999)
+                Finally
+                    Report.Dispose()
+                End Try
         End Select
     End Sub
 
@@ -334,8 +343,11 @@ Partial Public Class FrmReportViewer : Inherits System.Windows.Forms.Form
 
             Case 1
                 ' Copies is only used by the print branch. Screen and export ignore it.
-                Report.PrintToPrinter(Copies, True, 1, 9999)
-                Report.Dispose()
+                Try
+                    Report.PrintToPrinter(Copies, True, 1, 9999)
+                Finally
+                    Report.Dispose()
+                End Try
 
             Case 2
                 Dim Ext As String
