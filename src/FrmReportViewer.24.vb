@@ -143,8 +143,11 @@ Partial Public Class FrmReportViewer
                 ' The pages run from 1 to 9999, which covers the whole report for anything under
                 ' 10000 pages, and copies are collated. The report is disposed after printing,
                 ' since no viewer holds it.
-                report.PrintToPrinter(Copies, True, 1, 9999)
-                report.Dispose()
+                Try
+                    report.PrintToPrinter(Copies, True, 1, 9999)
+                Finally
+                    report.Dispose()
+                End Try
             Case 2 'Экспорт в файл
                 ' The format is matched case-insensitively. Anything other than XLS or PDF,
                 ' including an empty string, exports to Word. For example, FileName "svo" with
@@ -261,8 +264,11 @@ Partial Public Class FrmReportViewer
                 ' output uses the same record filter as the preview. Viewer must already be
                 ' assigned at this point.
                 report.RecordSelectionFormula = Viewer.SelectionFormula
-                report.PrintToPrinter(Copies, True, 1, 9999)
-                report.Dispose()
+                Try
+                    report.PrintToPrinter(Copies, True, 1, 9999)
+                Finally
+                    report.Dispose()
+                End Try
             Case 2 'Экспорт в файл
                 Dim punkt = ExportFormat.ToUpper()
                 Dim ext As String
@@ -363,8 +369,11 @@ Partial Public Class FrmReportViewer
                 Viewer.ReportSource = report
             Case 1 'Печать
                 ' The confirmation and duplicate reports always print a single copy.
-                report.PrintToPrinter(1, True, 1, 9999)
-                report.Dispose()
+                Try
+                    report.PrintToPrinter(1, True, 1, 9999)
+                Finally
+                    report.Dispose()
+                End Try
         End Select
 
     End Sub
@@ -417,8 +426,11 @@ Partial Public Class FrmReportViewer
             Case 0 'Просмотр
                 Viewer.ReportSource = report
             Case 1 'Печать
-                report.PrintToPrinter(1, True, 1, 9999)
-                report.Dispose()
+                Try
+                    report.PrintToPrinter(1, True, 1, 9999)
+                Finally
+                    report.Dispose()
+                End Try
         End Select
 
     End Sub
@@ -459,8 +471,11 @@ Partial Public Class FrmReportViewer
             Case 0 'Просмотр
                 Viewer.ReportSource = report
             Case 1 'Печать
-                report.PrintToPrinter(1, True, 1, 9999)
-                report.Dispose()
+                Try
+                    report.PrintToPrinter(1, True, 1, 9999)
+                Finally
+                    report.Dispose()
+                End Try
         End Select
 
     End Sub
