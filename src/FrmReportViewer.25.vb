@@ -50,8 +50,11 @@ Partial Public Class FrmReportViewer
         Viewer.ReportSource() = rpt
       Case 1 ' Printer
         ' Pages 1 to 9999 cover every page of any report up to that length.
-        rpt.PrintToPrinter(Copies, True, 1, 9999)
-        rpt.Dispose()
+        Try
+          rpt.PrintToPrinter(Copies, True, 1, 9999)
+        Finally
+          rpt.Dispose()
+        End Try
       Case 2
         Dim FileExt As String, FORMAT As Integer
         ' Any value other than XLS or PDF, including the empty default, exports as Word .doc.
@@ -219,8 +222,11 @@ Partial Public Class FrmReportViewer
       Case 0 'viewer
         Viewer.ReportSource() = rpt
       Case 1 ' Printer
-        rpt.PrintToPrinter(Copies, True, 1, 9999)
-        rpt.Dispose()
+        Try
+          rpt.PrintToPrinter(Copies, True, 1, 9999)
+        Finally
+          rpt.Dispose()
+        End Try
       Case 2
         Dim FileExt As String, FORMAT As Integer
         Select Case ExportFormat.ToUpper
@@ -363,8 +369,11 @@ Partial Public Class FrmReportViewer
       Case 0 'viewer
         Viewer.ReportSource() = rpt
       Case 1 ' Printer
-        rpt.PrintToPrinter(Copies, True, 1, 9999)
-        rpt.Dispose()
+        Try
+          rpt.PrintToPrinter(Copies, True, 1, 9999)
+        Finally
+          rpt.Dispose()
+        End Try
       Case 2
         Dim FileExt As String, FORMAT As Integer
         Select Case ExportFormat.ToUpper
