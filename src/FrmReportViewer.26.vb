@@ -78,8 +78,11 @@ Partial Public Class FrmReportViewer
             Case 1
                 ' Pages 1 to 9999 cover the whole report. Collation is on when Copies is more than
                 ' 1.
-                Report.PrintToPrinter(Copies, 1, 1, 9999)
-                Report.Dispose()
+                Try
+                    Report.PrintToPrinter(Copies, 1, 1, 9999)
+                Finally
+                    Report.Dispose()
+                End Try
             Case 2
                 Dim Ext As String = "", FormatExp As Integer
                 Select Case ExportFormat.ToUpper
@@ -139,8 +142,11 @@ Partial Public Class FrmReportViewer
                 FrmReportViewer.Viewer.ReportSource = Report
             Case 1
                 ' Printing always produces one copy of all pages.
-                Report.PrintToPrinter(1, 1, 1, 9999)
-                Report.Dispose()
+                Try
+                    Report.PrintToPrinter(1, 1, 1, 9999)
+                Finally
+                    Report.Dispose()
+                End Try
         End Select
     End Sub
     Public Shared Sub Print_RASPRED_IMPORT_USL(ByVal pTypePrint As Integer, ByVal pVidOplata_PD As Boolean)
@@ -170,8 +176,11 @@ Partial Public Class FrmReportViewer
             Case 0
                 FrmReportViewer.Viewer.ReportSource = Report
             Case 1
-                Report.PrintToPrinter(1, 1, 1, 9999)
-                Report.Dispose()
+                Try
+                    Report.PrintToPrinter(1, 1, 1, 9999)
+                Finally
+                    Report.Dispose()
+                End Try
         End Select
     End Sub
     ''' <summary>
@@ -205,8 +214,11 @@ Partial Public Class FrmReportViewer
             Case 0
                 FrmReportViewer.Viewer.ReportSource = Report
             Case 1
-                Report.PrintToPrinter(1, 1, 1, 9999)
-                Report.Dispose()
+                Try
+                    Report.PrintToPrinter(1, 1, 1, 9999)
+                Finally
+                    Report.Dispose()
+                End Try
         End Select
     End Sub
     Public Shared Sub Print_RASPRED_EXPORT_TOV(ByVal pTypePrint As Integer, ByVal pVidPD_Oplata As Boolean)
@@ -236,8 +248,11 @@ Partial Public Class FrmReportViewer
             Case 0
                 FrmReportViewer.Viewer.ReportSource = Report
             Case 1
-                Report.PrintToPrinter(1, 1, 1, 9999)
-                Report.Dispose()
+                Try
+                    Report.PrintToPrinter(1, 1, 1, 9999)
+                Finally
+                    Report.Dispose()
+                End Try
         End Select
     End Sub
     ''' <summary>
@@ -355,8 +370,11 @@ Partial Public Class FrmReportViewer
             Case 0
                 FrmReportViewer.Viewer.ReportSource = Report
             Case 1
-                Report.PrintToPrinter(1, 1, 1, 9999)
-                Report.Dispose()
+                Try
+                    Report.PrintToPrinter(1, 1, 1, 9999)
+                Finally
+                    Report.Dispose()
+                End Try
         End Select
     End Sub
     ''' <summary>
@@ -395,8 +413,11 @@ Partial Public Class FrmReportViewer
             Case 0
                 FrmReportViewer.Viewer.ReportSource = Report
             Case 1
-                Report.PrintToPrinter(1, 1, 1, 9999)
-                Report.Dispose()
+                Try
+                    Report.PrintToPrinter(1, 1, 1, 9999)
+                Finally
+                    Report.Dispose()
+                End Try
         End Select
     End Sub
 End Class
