@@ -206,8 +206,11 @@ Partial Public Class FrmReportViewer
                 Viewer.ReportSource = rpt
             Case 1
                 ' One copy, collated, pages 1 through 9999.
-                rpt.PrintToPrinter(1, True, 1, 9999)
-                rpt.Dispose()
+                Try
+                    rpt.PrintToPrinter(1, True, 1, 9999)
+                Finally
+                    rpt.Dispose()
+                End Try
         End Select
 
     End Sub
