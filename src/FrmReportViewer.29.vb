@@ -128,8 +128,11 @@ Partial Public Class FrmReportViewer
             Case 1
                 ' This prints one collated copy of pages 1 through 9999, so pages past 9999 would
                 ' not be printed.
-                OB_REZ.PrintToPrinter(1, True, 1, 9999)
-                OB_REZ.Dispose()
+                Try
+                    OB_REZ.PrintToPrinter(1, True, 1, 9999)
+                Finally
+                    OB_REZ.Dispose()
+                End Try
         End Select
     End Sub
 
