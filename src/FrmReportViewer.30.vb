@@ -179,8 +179,11 @@ Partial Public Class FrmReportViewer
             Case 1
                 ' Arguments are copies, collated, first page and last page. Pages 1 to 9999 cover
                 ' the whole document for any realistic length.
-                Report.PrintToPrinter(Copies, True, 1, 9999)
-                Report.Dispose()
+                Try
+                    Report.PrintToPrinter(Copies, True, 1, 9999)
+                Finally
+                    Report.Dispose()
+                End Try
             Case 2
                 Dim FileType As String
                 Dim ExportType As Integer
@@ -393,8 +396,11 @@ Partial Public Class FrmReportViewer
             Case 0
                 Viewer.ReportSource = Report
             Case 1
-                Report.PrintToPrinter(Copies, True, 1, 9999)
-                Report.Dispose()
+                Try
+                    Report.PrintToPrinter(Copies, True, 1, 9999)
+                Finally
+                    Report.Dispose()
+                End Try
             Case 2
                 Dim FileType As String
                 Dim ExportType As Integer
