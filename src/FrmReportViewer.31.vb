@@ -254,8 +254,11 @@ Partial Public Class FrmReportViewer
             Case 1 'Печать
                 ' The arguments are the copy count, collated, and pages 1 to 9999. The end page of
                 ' 9999 covers the whole form at any length below that.
-                rpt.PrintToPrinter(Copies, True, 1, 9999)
-                rpt.Dispose()
+                Try
+                    rpt.PrintToPrinter(Copies, True, 1, 9999)
+                Finally
+                    rpt.Dispose()
+                End Try
             Case 2 'Экспорт файла
                 Dim ext As String
                 Dim et As Integer
@@ -444,8 +447,11 @@ Partial Public Class FrmReportViewer
                 Viewer.ReportSource = rpt
 
             Case 1 'Печать
-                rpt.PrintToPrinter(Copies, True, 1, 9999)
-                rpt.Dispose()
+                Try
+                    rpt.PrintToPrinter(Copies, True, 1, 9999)
+                Finally
+                    rpt.Dispose()
+                End Try
 
             Case 2 'Экспорт файла
                 Dim ext As String
