@@ -238,8 +238,11 @@ Partial Public Class FrmReportViewer
                 'Печать
                 rptDoc.RecordSelectionFormula = Viewer.SelectionFormula
                 ' Collated copies, pages 1 to 9999.
-                rptDoc.PrintToPrinter(Copies, True, 1, 9999)
-                rptDoc.Dispose()
+                Try
+                    rptDoc.PrintToPrinter(Copies, True, 1, 9999)
+                Finally
+                    rptDoc.Dispose()
+                End Try
             Case 2
                 Dim ext As String
                 Dim ftt As Integer
