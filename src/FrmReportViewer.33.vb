@@ -198,8 +198,11 @@ Partial Public Class FrmReportViewer
                 ' copied here for both printing and export.
                 Report.RecordSelectionFormula = Viewer.SelectionFormula
                 ' Prints collated copies; the page range 1 to 9999 covers the whole report.
-                Report.PrintToPrinter(Copies, True, 1, 9999)
-                Report.Dispose()
+                Try
+                    Report.PrintToPrinter(Copies, True, 1, 9999)
+                Finally
+                    Report.Dispose()
+                End Try
             Case 2
                 Dim Ext As String
                 Dim ExportF As Integer
@@ -285,8 +288,11 @@ Partial Public Class FrmReportViewer
                 Viewer.ReportSource = report
             Case 1
                 'На принтер
-                report.PrintToPrinter(1, True, 1, 9999)
-                report.Dispose()
+                Try
+                    report.PrintToPrinter(1, True, 1, 9999)
+                Finally
+                    report.Dispose()
+                End Try
         End Select
     End Sub
 
@@ -331,8 +337,11 @@ Partial Public Class FrmReportViewer
                 Viewer.ReportSource = report
             Case 1
                 'На принтер
-                report.PrintToPrinter(1, True, 1, 9999)
-                report.Dispose()
+                Try
+                    report.PrintToPrinter(1, True, 1, 9999)
+                Finally
+                    report.Dispose()
+                End Try
         End Select
     End Sub
 
@@ -360,8 +369,11 @@ Partial Public Class FrmReportViewer
                 Viewer.ReportSource = Report
             Case 1
                 'На принтер
-                Report.PrintToPrinter(1, True, 1, 9999)
-                Report.Dispose()
+                Try
+                    Report.PrintToPrinter(1, True, 1, 9999)
+                Finally
+                    Report.Dispose()
+                End Try
         End Select
 
     End Sub
@@ -418,8 +430,11 @@ Partial Public Class FrmReportViewer
                 Viewer.ReportSource = Report
             Case 1
                 'На принтер
-                Report.PrintToPrinter(1, True, 1, 9999)
-                Report.Dispose()
+                Try
+                    Report.PrintToPrinter(1, True, 1, 9999)
+                Finally
+                    Report.Dispose()
+                End Try
         End Select
 
     End Sub
