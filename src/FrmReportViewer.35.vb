@@ -167,8 +167,11 @@ Partial Public Class FrmReportViewer
                 Viewer.ReportSource = rep
             Case 1
                 '---Печать на принтер (без просмотра)
-                rep.PrintToPrinter(1, True, 1, 9999)
-                rep.Dispose()
+                Try
+                    rep.PrintToPrinter(1, True, 1, 9999)
+                Finally
+                    rep.Dispose()
+                End Try
         End Select
     End Sub
 #End Region
