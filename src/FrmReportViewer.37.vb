@@ -239,8 +239,11 @@ Partial Public Class FrmReportViewer
                 ' Prints one collated copy of pages 1 through 9999, which in practice is the
                 ' whole report. The report is disposed straight away because no viewer holds
                 ' it.
-                Report.PrintToPrinter(1, True, 1, 9999)
-                Report.Dispose()
+                Try
+                    Report.PrintToPrinter(1, True, 1, 9999)
+                Finally
+                    Report.Dispose()
+                End Try
         End Select
     End Sub
 #End Region
@@ -281,8 +284,11 @@ Partial Public Class FrmReportViewer
             Case 0
                 Viewer.ReportSource = Report
             Case 1
-                Report.PrintToPrinter(1, True, 1, 9999)
-                Report.Dispose()
+                Try
+                    Report.PrintToPrinter(1, True, 1, 9999)
+                Finally
+                    Report.Dispose()
+                End Try
         End Select
     End Sub
 #End Region
@@ -352,8 +358,11 @@ Partial Public Class FrmReportViewer
             Case 0
                 Viewer.ReportSource = Report
             Case 1
-                Report.PrintToPrinter(1, True, 1, 9999)
-                Report.Dispose()
+                Try
+                    Report.PrintToPrinter(1, True, 1, 9999)
+                Finally
+                    Report.Dispose()
+                End Try
         End Select
     End Sub
 #End Region
@@ -382,8 +391,11 @@ Partial Public Class FrmReportViewer
             Case 0
                 Viewer.ReportSource = Report
             Case 1
-                Report.PrintToPrinter(1, True, 1, 9999)
-                Report.Dispose()
+                Try
+                    Report.PrintToPrinter(1, True, 1, 9999)
+                Finally
+                    Report.Dispose()
+                End Try
         End Select
     End Sub
     ''' <summary>
@@ -409,8 +421,11 @@ Partial Public Class FrmReportViewer
             Case 0
                 Viewer.ReportSource = Report
             Case 1
-                Report.PrintToPrinter(1, True, 1, 9999)
-                Report.Dispose()
+                Try
+                    Report.PrintToPrinter(1, True, 1, 9999)
+                Finally
+                    Report.Dispose()
+                End Try
         End Select
     End Sub
 #End Region
