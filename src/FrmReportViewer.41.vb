@@ -273,8 +273,11 @@ Partial Public Class FrmReportViewer
                 ' Prints one collated copy of pages 1 to 9999. The report is disposed only on this
                 ' path because it is not handed to the viewer. A TypePrint other than 0 or 1 does
                 ' neither.
-                Report.PrintToPrinter(1, True, 1, 9999)
-                Report.Dispose()
+                Try
+                    Report.PrintToPrinter(1, True, 1, 9999)
+                Finally
+                    Report.Dispose()
+                End Try
         End Select
     End Sub
 
@@ -369,8 +372,11 @@ Partial Public Class FrmReportViewer
             Case 0
                 Viewer.ReportSource = Report
             Case 1
-                Report.PrintToPrinter(1, True, 1, 9999)
-                Report.Dispose()
+                Try
+                    Report.PrintToPrinter(1, True, 1, 9999)
+                Finally
+                    Report.Dispose()
+                End Try
         End Select
 
 
@@ -459,8 +465,11 @@ Partial Public Class FrmReportViewer
             Case 0
                 Viewer.ReportSource = Report
             Case 1
-                Report.PrintToPrinter(1, True, 1, 9999)
-                Report.Dispose()
+                Try
+                    Report.PrintToPrinter(1, True, 1, 9999)
+                Finally
+                    Report.Dispose()
+                End Try
         End Select
 
 
