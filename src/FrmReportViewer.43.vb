@@ -46,8 +46,11 @@ Partial Public Class FrmReportViewer
             Case 1
                 ' Prints one copy, collated, pages 1 to 9999, which covers the whole report for
                 ' any realistic length.
-                rpt.PrintToPrinter(1, True, 1, 9999)
-                rpt.Dispose()
+                Try
+                    rpt.PrintToPrinter(1, True, 1, 9999)
+                Finally
+                    rpt.Dispose()
+                End Try
         End Select
 
     End Sub
@@ -82,8 +85,11 @@ Partial Public Class FrmReportViewer
             Case 0
                 Viewer.ReportSource = rpt
             Case 1
-                rpt.PrintToPrinter(1, True, 1, 9999)
-                rpt.Dispose()
+                Try
+                    rpt.PrintToPrinter(1, True, 1, 9999)
+                Finally
+                    rpt.Dispose()
+                End Try
         End Select
 
     End Sub
@@ -116,8 +122,11 @@ Partial Public Class FrmReportViewer
             Case 0
                 Viewer.ReportSource = rpt
             Case 1
-                rpt.PrintToPrinter(1, True, 1, 9999)
-                rpt.Dispose()
+                Try
+                    rpt.PrintToPrinter(1, True, 1, 9999)
+                Finally
+                    rpt.Dispose()
+                End Try
         End Select
 
     End Sub
@@ -151,8 +160,11 @@ Partial Public Class FrmReportViewer
             Case 0
                 Viewer.ReportSource = rpt
             Case 1
-                rpt.PrintToPrinter(1, True, 1, 9999)
-                rpt.Dispose()
+                Try
+                    rpt.PrintToPrinter(1, True, 1, 9999)
+                Finally
+                    rpt.Dispose()
+                End Try
         End Select
 
     End Sub
@@ -241,8 +253,11 @@ Partial Public Class FrmReportViewer
             Case 0
                 Viewer.ReportSource = rpt
             Case 1
-                rpt.PrintToPrinter(1, True, 1, 9999)
-                rpt.Dispose()
+                Try
+                    rpt.PrintToPrinter(1, True, 1, 9999)
+                Finally
+                    rpt.Dispose()
+                End Try
         End Select
 
 
@@ -284,8 +299,11 @@ Partial Public Class FrmReportViewer
             Case 0
                 Viewer.ReportSource = rpt
             Case 1
-                rpt.PrintToPrinter(1, True, 1, 9999)
-                rpt.Dispose()
+                Try
+                    rpt.PrintToPrinter(1, True, 1, 9999)
+                Finally
+                    rpt.Dispose()
+                End Try
         End Select
 
     End Sub
