@@ -202,8 +202,11 @@ Partial Public Class FrmReportViewer
             Case 1
                 ' Pages 1 to 9999 are printed with collation, so any statement up to that length
                 ' prints in full.
-                Report.PrintToPrinter(Copies, True, 1, 9999)
-                Report.Dispose()
+                Try
+                    Report.PrintToPrinter(Copies, True, 1, 9999)
+                Finally
+                    Report.Dispose()
+                End Try
             Case 2
                 Dim expFormat As String
                 Dim ex As Integer
