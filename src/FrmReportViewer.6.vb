@@ -304,8 +304,11 @@ Partial Public Class FrmReportViewer
             Case 1  ' Print report
                 ' Prints collated copies of pages 1 through 9999, which covers the whole report
                 ' for any shorter length.
-                oRpt.PrintToPrinter(Copies, True, 1, 9999)
-                oRpt.Dispose()
+                Try
+                    oRpt.PrintToPrinter(Copies, True, 1, 9999)
+                Finally
+                    oRpt.Dispose()
+                End Try
             Case 2  ' Export report
                 Dim sExt As String
                 Dim eft As ExportFormatType
