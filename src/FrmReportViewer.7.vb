@@ -260,8 +260,11 @@ Partial Public Class FrmReportViewer
                 ' must already exist.
                 oRpt.RecordSelectionFormula = Viewer.SelectionFormula
                 ' Pages 1 to 9999 with collation on. Pages beyond 9999 would not print.
-                oRpt.PrintToPrinter(Copies, True, 1, 9999)
-                oRpt.Dispose()
+                Try
+                    oRpt.PrintToPrinter(Copies, True, 1, 9999)
+                Finally
+                    oRpt.Dispose()
+                End Try
             Case 2 'сохрание в файл
                 Dim sFileExt As String
                 ' These are numeric export format codes paired with their extension. Code 16 goes
