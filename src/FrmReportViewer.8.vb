@@ -332,8 +332,11 @@ Partial Public Class FrmReportViewer
 
                 ' Copies are collated. The page range 1 to 9999 prints every page of any record
                 ' shorter than 10,000 pages.
-                rpt.PrintToPrinter(Copies, True, 1, 9999)
-                rpt.Dispose()
+                Try
+                    rpt.PrintToPrinter(Copies, True, 1, 9999)
+                Finally
+                    rpt.Dispose()
+                End Try
 
             Case 2
 
