@@ -290,8 +290,11 @@ Partial Public Class FrmReportViewer
 
             Case 1 'печать
                 ' Prints Copies collated copies of pages 1 through 9999, then releases the report.
-                rpt181I_6062.PrintToPrinter(Copies, True, 1, 9999)
-                rpt181I_6062.Dispose()
+                Try
+                    rpt181I_6062.PrintToPrinter(Copies, True, 1, 9999)
+                Finally
+                    rpt181I_6062.Dispose()
+                End Try
 
             Case 2 'экспорт
 
