@@ -312,9 +312,12 @@ Partial Public Class FrmReportViewer
                 Viewer.ReportSource = Report
             Case 1
                 ' Printing is collated and covers pages 1 to 9999, so any page past 9999 is not
-                ' printed. The report is disposed only after PrintToPrinter returns.
-                Report.PrintToPrinter(Copies, True, 1, 9999)
-                Report.Dispose()
+                ' printed. The report is disposed after PrintToPrinter, also when it throws.
+                Try
+                    Report.PrintToPrinter(Copies, True, 1, 9999)
+                Finally
+                    Report.Dispose()
+                End Try
             ' A TypePrint other than 0, 1 or 2 builds the report and then does nothing with it.
             Case 2
                 Dim ExportFormatTypeN As CrystalDecisions.Shared.ExportFormatType
