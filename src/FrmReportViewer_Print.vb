@@ -217,8 +217,11 @@ Partial Public Class FrmReportViewer
             Case 1
                 ' Prints pages 1 to 9999 collated, which covers the whole form, then releases the
                 ' report.
-                Rpt.PrintToPrinter(Copies, True, 1, 9999)
-                Rpt.Dispose()
+                Try
+                    Rpt.PrintToPrinter(Copies, True, 1, 9999)
+                Finally
+                    Rpt.Dispose()
+                End Try
             Case 2
                 Dim Ext As String = ""
                 Dim FExp As Integer
