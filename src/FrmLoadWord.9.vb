@@ -469,9 +469,8 @@ Partial Public Class FrmLoadWord
                                 ' before the next row.
                                 sFieldType = GetTypeCurItemFromDBTable(sCurColumn, sTableName, nCurLength, sCurNULL)
                                 If nCurLength < 0 Then
-                                    ' The message names the table bookmark, not the cell.
-                                    MsgError("Ошибка при разборе поля " + GetDescField(oBookM.Name, sTable) + " из файла " + FileName + vbCrLf + sFieldType, Me.Text)
-                                    WriteError(sw, "Ошибка при разборе поля " + GetDescField(oBookM.Name, sTable) + " из файла " + FileName, sFieldType)
+                                    MsgError("Ошибка при разборе поля " + GetDescField(sCurColumn, sTable) + " из файла " + FileName + vbCrLf + sFieldType, Me.Text)
+                                    WriteError(sw, "Ошибка при разборе поля " + GetDescField(sCurColumn, sTable) + " из файла " + FileName, sFieldType)
                                     WriteTab(sw)
                                     WriteString(sw, "Загрузка/проверка информации из " + FileName + " прервана.")
                                     Return False
