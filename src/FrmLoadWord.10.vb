@@ -279,11 +279,11 @@ Partial Public Class FrmLoadWord
 
                             If lLength < 0 Then
                                 Common.MsgError("Ошибка при разборе поля " + _
-                                                IMPORT_EXPORT_DATA.GetDescField(ItemBMWord.Name, sNameTable) + _
+                                                IMPORT_EXPORT_DATA.GetDescField(sNameField, sNameTable) + _
                                                 " из файла " + FileName + vbCrLf + TypeData, Me.Text)
 
                                 IMPORT_EXPORT_DATA.WriteError(Me.sw, "Ошибка при разборе поля " + _
-                                                                    IMPORT_EXPORT_DATA.GetDescField(ItemBMWord.Name, sNameTable) + _
+                                                                    IMPORT_EXPORT_DATA.GetDescField(sNameField, sNameTable) + _
                                                                     " из файла " + FileName, TypeData)
 
                                 IMPORT_EXPORT_DATA.WriteTab(Me.sw)
