@@ -187,8 +187,8 @@ Partial Public Class FrmLoadWord
                                 C_SCHET = sTable
                                 C_SCHET_COLUMN_TYPE = GetTypeCurItemFromDBTable(N_SCHET, C_SCHET, N_SCHET_COLUMN_LENGTH, N_SCHET_COLUMN_ISNULL)
                                 If N_SCHET_COLUMN_LENGTH < 0 Then 'error type 
-                                    MsgError("Ошибка при разборе поля " & GetDescField(Bookm.Name, C_SCHET) & " из файла " & FileName & Chr(13) & Chr(10) & C_SCHET_COLUMN_TYPE, Me.Text)
-                                    WriteError(sw, "Ошибка при разборе поля " & GetDescField(Bookm.Name, C_SCHET) & " из файла " & FileName, C_SCHET_COLUMN_TYPE)
+                                    MsgError("Ошибка при разборе поля " & GetDescField(N_SCHET, C_SCHET) & " из файла " & FileName & Chr(13) & Chr(10) & C_SCHET_COLUMN_TYPE, Me.Text)
+                                    WriteError(sw, "Ошибка при разборе поля " & GetDescField(N_SCHET, C_SCHET) & " из файла " & FileName, C_SCHET_COLUMN_TYPE)
                                     WriteTab(sw) : WriteString(sw, "Загрузка/проверка информации из " & FileName & " прервана.")
                                     Exit Function
                                 End If
