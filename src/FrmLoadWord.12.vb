@@ -216,8 +216,8 @@ Partial Public Class FrmLoadWord
                             If curlenfield < 0 Then
                                 ' The bookmark name, not a variable name, is passed as the field
                                 ' description here.
-                                Common.MsgError("Ошибка при разборе поля " & IMPORT_EXPORT_DATA.GetDescField(WordBookmark.Name, NameTable) & " из файла " & FileName & vbCrLf & TypeCurItemFromDBTable, Me.Text)
-                                IMPORT_EXPORT_DATA.WriteError(sw, "Ошибка при разборе поля " & IMPORT_EXPORT_DATA.GetDescField(WordBookmark.Name, NameTable) & " из файла " & FileName, TypeCurItemFromDBTable)
+                                Common.MsgError("Ошибка при разборе поля " & IMPORT_EXPORT_DATA.GetDescField(NameField, NameTable) & " из файла " & FileName & vbCrLf & TypeCurItemFromDBTable, Me.Text)
+                                IMPORT_EXPORT_DATA.WriteError(sw, "Ошибка при разборе поля " & IMPORT_EXPORT_DATA.GetDescField(NameField, NameTable) & " из файла " & FileName, TypeCurItemFromDBTable)
                                 IMPORT_EXPORT_DATA.WriteTab(sw)
                                 IMPORT_EXPORT_DATA.WriteString(sw, "Загрузка/проверка информации из " & FileName & " прервана.")
                                 Exit Function
