@@ -305,14 +305,12 @@ Partial Public Class FrmLoadWord
                                         strISNullCurItem = "1"
                                     End If
 
-                                    ' The error text is built from the bookmark name and the
-                                    ' current table, not from the column being read.
                                     If LengthCurItem < 0 Then
                                         'ошибка при разборе поля 
-                                        MsgError("Ошибка при разборе поля " & GetDescField(BookmarkCurItem.Name, NameTableCurItem) & _
+                                        MsgError("Ошибка при разборе поля " & GetDescField(NameFieldCurItem, NameTableCurItem) & _
                                         " из файла " & FileName & Chr(13) & Chr(10) & TypeCurItem, Me.Text)
 
-                                        Call WriteError(sw, "Ошибка при разборе поля " & GetDescField(BookmarkCurItem.Name, NameTableCurItem) & " из файла " & FileName, TypeCurItem)
+                                        Call WriteError(sw, "Ошибка при разборе поля " & GetDescField(NameFieldCurItem, NameTableCurItem) & " из файла " & FileName, TypeCurItem)
                                         Call WriteTab(sw)
                                         Call WriteString(sw, "Загрузка/проверка информации из " & FileName & " прервана.")
                                         Exit Function
