@@ -336,8 +336,8 @@ Partial Public Class FrmLoadWord
                                 sTypeCur = IMPORT_EXPORT_DATA.GetTypeCurItemFromDBTable(sNameFieldCur, sNameTabCur, iLengthCur, sISNullCur)
 
                                 If iLengthCur < 0 Then
-                                    Common.MsgError("Ошибка при разборе поля " & IMPORT_EXPORT_DATA.GetDescField(BmCur.Name, sNameTabCur) & " из файла " & FileName & Chr(13) & Chr(10) & sTypeCur, Me.Text)
-                                    IMPORT_EXPORT_DATA.WriteError(sw, "Ошибка при разборе поля " & IMPORT_EXPORT_DATA.GetDescField(BmCur.Name, sNameTabCur) & " из файла " & FileName, sTypeCur)
+                                    Common.MsgError("Ошибка при разборе поля " & IMPORT_EXPORT_DATA.GetDescField(sNameFieldCur, sNameTabCur) & " из файла " & FileName & Chr(13) & Chr(10) & sTypeCur, Me.Text)
+                                    IMPORT_EXPORT_DATA.WriteError(sw, "Ошибка при разборе поля " & IMPORT_EXPORT_DATA.GetDescField(sNameFieldCur, sNameTabCur) & " из файла " & FileName, sTypeCur)
                                     IMPORT_EXPORT_DATA.WriteTab(sw)
                                     IMPORT_EXPORT_DATA.WriteString(sw, "Загрузка/проверка информации из " & FileName & " прервана.")
                                     Exit Function
@@ -426,8 +426,8 @@ Partial Public Class FrmLoadWord
                                 sTypeCur = IMPORT_EXPORT_DATA.GetTypeCurItemFromDBTable(sNameFieldCur, sNameTabCur, iLengthCur, sISNullCur)
 
                                 If iLengthCur < 0 Then
-                                    Common.MsgError("Ошибка при разборе поля " & IMPORT_EXPORT_DATA.GetDescField(BmCur.Name, sNameTabCur) & " из файла " & FileName & Chr(13) & Chr(10) & sTypeCur, Me.Text)
-                                    IMPORT_EXPORT_DATA.WriteError(sw, "Ошибка при разборе поля " & IMPORT_EXPORT_DATA.GetDescField(BmCur.Name, sNameTabCur) & " из файла " & FileName, sTypeCur)
+                                    Common.MsgError("Ошибка при разборе поля " & IMPORT_EXPORT_DATA.GetDescField(sNameFieldCur, sNameTabCur) & " из файла " & FileName & Chr(13) & Chr(10) & sTypeCur, Me.Text)
+                                    IMPORT_EXPORT_DATA.WriteError(sw, "Ошибка при разборе поля " & IMPORT_EXPORT_DATA.GetDescField(sNameFieldCur, sNameTabCur) & " из файла " & FileName, sTypeCur)
                                     IMPORT_EXPORT_DATA.WriteTab(sw)
                                     IMPORT_EXPORT_DATA.WriteString(sw, "Загрузка/проверка информации из " & FileName & " прервана.")
                                     Exit Function
@@ -524,8 +524,8 @@ Partial Public Class FrmLoadWord
                                 End Select
 
                                 If iLengthCur < 0 Then
-                                    Common.MsgError("Ошибка при разборе поля " & IMPORT_EXPORT_DATA.GetDescField(BmCur.Name, sNameTabCur) & " из файла " & FileName & Chr(13) & Chr(10) & sTypeCur, Me.Text)
-                                    IMPORT_EXPORT_DATA.WriteError(sw, "Ошибка при разборе поля " & IMPORT_EXPORT_DATA.GetDescField(BmCur.Name, sNameTabCur) & " из файла " & FileName, sTypeCur)
+                                    Common.MsgError("Ошибка при разборе поля " & IMPORT_EXPORT_DATA.GetDescField(sNameFieldCur, sNameTabCur) & " из файла " & FileName & Chr(13) & Chr(10) & sTypeCur, Me.Text)
+                                    IMPORT_EXPORT_DATA.WriteError(sw, "Ошибка при разборе поля " & IMPORT_EXPORT_DATA.GetDescField(sNameFieldCur, sNameTabCur) & " из файла " & FileName, sTypeCur)
                                     IMPORT_EXPORT_DATA.WriteTab(sw)
                                     IMPORT_EXPORT_DATA.WriteString(sw, "Загрузка/проверка информации из " & FileName & " прервана.")
                                     Exit Function
@@ -602,8 +602,8 @@ Partial Public Class FrmLoadWord
                                 sTypeCur = IMPORT_EXPORT_DATA.GetTypeCurItemFromDBTable(sNameFieldCur, sNameTabCur, iLengthCur, sISNullCur)
 
                                 If iLengthCur < 0 Then
-                                    Common.MsgError("Ошибка при разборе поля " & IMPORT_EXPORT_DATA.GetDescField(BmCur.Name, sNameTabCur) & " из файла " & FileName & Chr(13) & Chr(10) & sTypeCur, Me.Text)
-                                    IMPORT_EXPORT_DATA.WriteError(sw, "Ошибка при разборе поля " & IMPORT_EXPORT_DATA.GetDescField(BmCur.Name, sNameTabCur) & " из файла " & FileName, sTypeCur)
+                                    Common.MsgError("Ошибка при разборе поля " & IMPORT_EXPORT_DATA.GetDescField(sNameFieldCur, sNameTabCur) & " из файла " & FileName & Chr(13) & Chr(10) & sTypeCur, Me.Text)
+                                    IMPORT_EXPORT_DATA.WriteError(sw, "Ошибка при разборе поля " & IMPORT_EXPORT_DATA.GetDescField(sNameFieldCur, sNameTabCur) & " из файла " & FileName, sTypeCur)
                                     IMPORT_EXPORT_DATA.WriteTab(sw)
                                     IMPORT_EXPORT_DATA.WriteString(sw, "Загрузка/проверка информации из " & FileName & " прервана.")
                                     Exit Function
@@ -656,8 +656,8 @@ Partial Public Class FrmLoadWord
                         sNameFieldCur = "F2_R63_USL"
                         sTypeCur = IMPORT_EXPORT_DATA.GetTypeCurItemFromDBTable(sNameFieldCur, sNameTabCur, iLengthCur, sISNullCur)
                         If iLengthCur < 0 Then
-                            Common.MsgError("Ошибка при разборе поля " & IMPORT_EXPORT_DATA.GetDescField(BmCur.Name, sNameTabCur) & " из файла " & FileName & Chr(13) & Chr(10) & sTypeCur, Me.Text)
-                            IMPORT_EXPORT_DATA.WriteError(sw, "Ошибка при разборе поля " & IMPORT_EXPORT_DATA.GetDescField(BmCur.Name, sNameTabCur) & " из файла " & FileName, sTypeCur)
+                            Common.MsgError("Ошибка при разборе поля " & IMPORT_EXPORT_DATA.GetDescField(sNameFieldCur, sNameTabCur) & " из файла " & FileName & Chr(13) & Chr(10) & sTypeCur, Me.Text)
+                            IMPORT_EXPORT_DATA.WriteError(sw, "Ошибка при разборе поля " & IMPORT_EXPORT_DATA.GetDescField(sNameFieldCur, sNameTabCur) & " из файла " & FileName, sTypeCur)
                             IMPORT_EXPORT_DATA.WriteTab(sw)
                             IMPORT_EXPORT_DATA.WriteString(sw, "Загрузка/проверка информации из " & FileName & " прервана.")
                             Exit Function
@@ -754,8 +754,8 @@ Partial Public Class FrmLoadWord
                                     sTypeCur = IMPORT_EXPORT_DATA.GetTypeCurItemFromDBTable(sNameFieldCur, sNameTabCur, iLengthCur, sISNullCur)
 
                                     If iLengthCur < 0 Then
-                                        Common.MsgError("Ошибка при разборе поля " & IMPORT_EXPORT_DATA.GetDescField(BmCur.Name, sNameTabCur) & " из файла " & FileName & Chr(13) & Chr(10) & sTypeCur, Me.Text)
-                                        IMPORT_EXPORT_DATA.WriteError(sw, "Ошибка при разборе поля " & IMPORT_EXPORT_DATA.GetDescField(BmCur.Name, sNameTabCur) & " из файла " & FileName, sTypeCur)
+                                        Common.MsgError("Ошибка при разборе поля " & IMPORT_EXPORT_DATA.GetDescField(sNameFieldCur, sNameTabCur) & " из файла " & FileName & Chr(13) & Chr(10) & sTypeCur, Me.Text)
+                                        IMPORT_EXPORT_DATA.WriteError(sw, "Ошибка при разборе поля " & IMPORT_EXPORT_DATA.GetDescField(sNameFieldCur, sNameTabCur) & " из файла " & FileName, sTypeCur)
                                         IMPORT_EXPORT_DATA.WriteTab(sw)
                                         IMPORT_EXPORT_DATA.WriteString(sw, "Загрузка/проверка информации из " & FileName & " прервана.")
                                         Exit Function
@@ -803,8 +803,8 @@ Partial Public Class FrmLoadWord
                         sNameFieldCur = "F2_R64_USL"
                         sTypeCur = IMPORT_EXPORT_DATA.GetTypeCurItemFromDBTable(sNameFieldCur, sNameTabCur, iLengthCur, sISNullCur)
                         If iLengthCur < 0 Then
-                            Common.MsgError("Ошибка при разборе поля " & IMPORT_EXPORT_DATA.GetDescField(BmCur.Name, sNameTabCur) & " из файла " & FileName & Chr(13) & Chr(10) & sTypeCur, Me.Text)
-                            IMPORT_EXPORT_DATA.WriteError(sw, "Ошибка при разборе поля " & IMPORT_EXPORT_DATA.GetDescField(BmCur.Name, sNameTabCur) & " из файла " & FileName, sTypeCur)
+                            Common.MsgError("Ошибка при разборе поля " & IMPORT_EXPORT_DATA.GetDescField(sNameFieldCur, sNameTabCur) & " из файла " & FileName & Chr(13) & Chr(10) & sTypeCur, Me.Text)
+                            IMPORT_EXPORT_DATA.WriteError(sw, "Ошибка при разборе поля " & IMPORT_EXPORT_DATA.GetDescField(sNameFieldCur, sNameTabCur) & " из файла " & FileName, sTypeCur)
                             IMPORT_EXPORT_DATA.WriteTab(sw)
                             IMPORT_EXPORT_DATA.WriteString(sw, "Загрузка/проверка информации из " & FileName & " прервана.")
                             Exit Function
