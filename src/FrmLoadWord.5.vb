@@ -323,8 +323,8 @@ Partial Public Class FrmLoadWord
                                 If sColumn.Trim.Length > 0 Then
                                     sTypeColumn = GetTypeCurItemFromDBTable(sColumn, sTableForColumn, nLength, sISNull)
                                     If nLength < 0 Then
-                                        Common.MsgError("Ошибка при разборе поля " & GetDescField(varWord.Name, sTableForColumn) & " из файла " & FileName & vbNewLine & sTypeColumn, Me.Text)
-                                        WriteError(sw, "Ошибка при разборе поля " & GetDescField(varWord.Name, sTableForColumn) & " из файла " & FileName, sTypeColumn)
+                                        Common.MsgError("Ошибка при разборе поля " & GetDescField(sColumn, sTableForColumn) & " из файла " & FileName & vbNewLine & sTypeColumn, Me.Text)
+                                        WriteError(sw, "Ошибка при разборе поля " & GetDescField(sColumn, sTableForColumn) & " из файла " & FileName, sTypeColumn)
                                         WriteTab(sw)
                                         WriteString(sw, "Загрузка/проверка информации из " & FileName & " прервана.")
                                         Exit Function
@@ -441,8 +441,8 @@ Partial Public Class FrmLoadWord
 
                                 sTypeColumn = GetTypeCurItemFromDBTable(sColumn, sTableForColumn, nLength, sISNull)
                                 If nLength < 0 Then
-                                    Common.MsgError("Ошибка при разборе поля " & GetDescField(varWord.Name, sTableForColumn) & " из файла " & FileName & vbNewLine & sTypeColumn, Me.Text)
-                                    WriteError(sw, "Ошибка при разборе поля " & GetDescField(varWord.Name, sTableForColumn) & " из файла " & FileName, sTypeColumn)
+                                    Common.MsgError("Ошибка при разборе поля " & GetDescField(sColumn, sTableForColumn) & " из файла " & FileName & vbNewLine & sTypeColumn, Me.Text)
+                                    WriteError(sw, "Ошибка при разборе поля " & GetDescField(sColumn, sTableForColumn) & " из файла " & FileName, sTypeColumn)
                                     WriteTab(sw)
                                     WriteString(sw, "Загрузка/проверка информации из " & FileName & " прервана.")
                                     Exit Function
@@ -561,8 +561,8 @@ Partial Public Class FrmLoadWord
                                 End Select
 
                                 If nLength < 0 Then
-                                    Common.MsgError("Ошибка при разборе поля " & GetDescField(varWord.Name, sTableForColumn) & " из файла " & FileName & vbNewLine & sTypeColumn, Me.Text)
-                                    WriteError(sw, "Ошибка при разборе поля " & GetDescField(varWord.Name, sTableForColumn) & " из файла " & FileName, sTypeColumn)
+                                    Common.MsgError("Ошибка при разборе поля " & GetDescField(sColumn, sTableForColumn) & " из файла " & FileName & vbNewLine & sTypeColumn, Me.Text)
+                                    WriteError(sw, "Ошибка при разборе поля " & GetDescField(sColumn, sTableForColumn) & " из файла " & FileName, sTypeColumn)
                                     WriteTab(sw)
                                     WriteString(sw, "Загрузка/проверка информации из " & FileName & " прервана.")
                                     Exit Function
@@ -657,8 +657,8 @@ Partial Public Class FrmLoadWord
                                 If sColumn.Trim.Length > 0 Then
                                     sTypeColumn = GetTypeCurItemFromDBTable(sColumn, sTableForColumn, nLength, sISNull)
                                     If nLength < 0 Then
-                                        Common.MsgError("Ошибка при разборе поля " & GetDescField(varWord.Name, sTableForColumn) & " из файла " & FileName & vbNewLine & sTypeColumn, Me.Text)
-                                        WriteError(sw, "Ошибка при разборе поля " & GetDescField(varWord.Name, sTableForColumn) & " из файла " & FileName, sTypeColumn)
+                                        Common.MsgError("Ошибка при разборе поля " & GetDescField(sColumn, sTableForColumn) & " из файла " & FileName & vbNewLine & sTypeColumn, Me.Text)
+                                        WriteError(sw, "Ошибка при разборе поля " & GetDescField(sColumn, sTableForColumn) & " из файла " & FileName, sTypeColumn)
                                         WriteTab(sw)
                                         WriteString(sw, "Загрузка/проверка информации из " & FileName & " прервана.")
                                         Exit Function
