@@ -631,8 +631,8 @@ Partial Public Class FrmLoadWord
                                 If NameField.Trim().Length > 0 Then
                                     TypeDB = GetTypeCurItemFromDBTable(NameField, NameTable, Length, ISNull)
                                     If Length < 0 Then
-                                        MsgError("Ошибка при разборе поля " & GetDescField(ItemBookmark.Name, NameTable) & " из файла " & FileName & Chr(13) & Chr(10) & TypeDB, Me.Text)
-                                        WriteError(sw, "Ошибка при разборе поля " & GetDescField(ItemBookmark.Name, NameTable) & " из файла " & FileName, TypeDB)
+                                        MsgError("Ошибка при разборе поля " & GetDescField(NameField, NameTable) & " из файла " & FileName & Chr(13) & Chr(10) & TypeDB, Me.Text)
+                                        WriteError(sw, "Ошибка при разборе поля " & GetDescField(NameField, NameTable) & " из файла " & FileName, TypeDB)
                                         WriteTab(sw)
                                         WriteString(sw, "Загрузка/проверка информации из " & FileName & " прервана.")
                                         Exit Function
@@ -763,8 +763,8 @@ Partial Public Class FrmLoadWord
                                 'Выбираем параметры из текущего БД (поля)
                                 TypeDB = GetTypeCurItemFromDBTable(NameField, NameTable, Length, ISNull)
                                 If Length < 0 Then
-                                    MsgError("Ошибка при разборе поля " & GetDescField(ItemBookmark.Name, NameTable) & " из файла " & FileName & Chr(13) & Chr(10) & TypeDB, Me.Text)
-                                    WriteError(sw, "Ошибка при разборе поля " & GetDescField(ItemBookmark.Name, NameTable) & " из файла " & FileName, TypeDB)
+                                    MsgError("Ошибка при разборе поля " & GetDescField(NameField, NameTable) & " из файла " & FileName & Chr(13) & Chr(10) & TypeDB, Me.Text)
+                                    WriteError(sw, "Ошибка при разборе поля " & GetDescField(NameField, NameTable) & " из файла " & FileName, TypeDB)
                                     WriteTab(sw)
                                     WriteString(sw, "Загрузка/проверка информации из " & FileName & " прервана.")
                                     Exit Function
@@ -895,8 +895,8 @@ Partial Public Class FrmLoadWord
                                 End Select
 
                                 If Length < 0 Then
-                                    MsgError("Ошибка при разборе поля " & GetDescField(ItemBookmark.Name, NameTable) & " из файла " & FileName & Chr(13) & Chr(10) & TypeDB, Me.Text)
-                                    WriteError(sw, "Ошибка при разборе поля " & GetDescField(ItemBookmark.Name, NameTable) & " из файла " & FileName, TypeDB)
+                                    MsgError("Ошибка при разборе поля " & GetDescField(NameField, NameTable) & " из файла " & FileName & Chr(13) & Chr(10) & TypeDB, Me.Text)
+                                    WriteError(sw, "Ошибка при разборе поля " & GetDescField(NameField, NameTable) & " из файла " & FileName, TypeDB)
                                     WriteTab(sw)
                                     WriteString(sw, "Загрузка/проверка информации из " & FileName & " прервана.")
                                     Exit Function
@@ -1003,8 +1003,8 @@ Partial Public Class FrmLoadWord
                                     TypeDB = GetTypeCurItemFromDBTable(NameField, NameTable, Length, ISNull)
 
                                     If Length < 0 Then
-                                        MsgError("Ошибка при разборе поля " & GetDescField(ItemBookmark.Name, NameTable) & " из файла " & FileName & Chr(13) & Chr(10) & TypeDB, Me.Text)
-                                        WriteError(sw, "Ошибка при разборе поля " & GetDescField(ItemBookmark.Name, NameTable) & " из файла " & FileName, TypeDB)
+                                        MsgError("Ошибка при разборе поля " & GetDescField(NameField, NameTable) & " из файла " & FileName & Chr(13) & Chr(10) & TypeDB, Me.Text)
+                                        WriteError(sw, "Ошибка при разборе поля " & GetDescField(NameField, NameTable) & " из файла " & FileName, TypeDB)
                                         WriteTab(sw)
                                         WriteString(sw, "Загрузка/проверка информации из " & FileName & " прервана.")
                                         Exit Function
