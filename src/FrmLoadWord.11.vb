@@ -141,8 +141,8 @@ Partial Public Class FrmLoadWord
                 ' Selecting the bookmark moves Word's selection, and the first table in that
                 ' selection is the one read.
                 Dim MyTable = WordApp.Selection.Tables.Item(1)
-                iRow = 1
-                iRow_Old = 5
+                iRow = 0
+                iRow_Old = 0
 
                 ' Rows before 5 are never read.
                 For jj As Integer = 5 To MyTable.Rows.Count
@@ -164,10 +164,9 @@ Partial Public Class FrmLoadWord
                         For i As Integer = 1 To MyTable.Columns.Count
                             TextItem = DeleteSystemSymbol(MyTable.Cell(jj, i).Range.Text, False)
 
-                            ' iRow starts at 1 with iRow_Old preset to 5, so a filled row 5 keeps
-                            ' number 1 and each later filled row adds one. If row 5 is empty, the
-                            ' first filled row is numbered 2. For example, filled rows 5, 7 and 8
-                            ' get 1, 2 and 3, while filled rows 6 and 9 get 2 and 3.
+                            ' iRow starts at 0, so the first filled row is numbered 1 and each
+                            ' later filled row adds one. For example, filled rows 6 and 9 get 1
+                            ' and 2.
                             If iRow_Old <> jj Then
                                 iRow += 1
                                 iRow_Old = jj
