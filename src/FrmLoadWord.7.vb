@@ -173,10 +173,10 @@ Partial Public Class FrmLoadWord
             If o.NAME.ToString.Trim.ToUpper = "bmTabSPR_CONFIRM".ToUpper Then
                 CType(WordDoc.Bookmarks("bmTabSPR_CONFIRM"), Object).Select()
                 Variables = WordApp.Selection.Tables.Item(1)
-                iRow = 1
-                ' Row 5 is pre-marked as seen, so it keeps number 1. Each later kept row adds one,
-                ' and blank rows get no number.
-                iTableRowOld = 5
+                iRow = 0
+                ' The first kept row gets number 1. Each later kept row adds one, and blank rows
+                ' get no number.
+                iTableRowOld = 0
                 ' Data starts at row 5; rows 1-4 are the table heading.
                 For iTableRow = 5 To Variables.Rows.Count
                     flRow = False
