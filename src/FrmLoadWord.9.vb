@@ -353,12 +353,12 @@ Partial Public Class FrmLoadWord
                 Dim iNumRows As Integer
                 Dim iNumColumns As Integer
                 Dim iRow, iColumn As Integer
-                ' The counter starts at 1, with iPrevNPP on table row 5, so the first data row
-                ' becomes row 1. Each later nonblank table row adds one. Blank rows are skipped
+                ' The counter starts at 0, so the first nonblank data row becomes row 1. Each
+                ' later nonblank table row adds one. Blank rows are skipped
                 ' without counting, so Row values number the filled rows and ignore the number
                 ' typed in column 1. For example, typed numbers 1, 3, 4 become rows 1, 2, 3.
-                iPrevNumRow = 1
-                iPrevNPP = 5
+                iPrevNumRow = 0
+                iPrevNPP = 0
                 iNumRows = oTable.Rows.Count
                 For iRow = 5 To iNumRows
                     PRExistInfo = False
