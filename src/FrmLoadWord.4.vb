@@ -268,12 +268,11 @@ Partial Public Class FrmLoadWord
 
 
                     sNameTabCur = "RAZRESH"
-                    ' The first data row keeps Row 1, because iIndexRowPrev starts equal to it.
-                    ' Each later row holding a value takes the next number, and rows skipped as
-                    ' empty leave no gap. If the first data row is empty, numbering starts at 2:
-                    ' with row 3 empty and rows 4 and 5 filled, those rows get Row 2 and Row 3.
-                    iIndexRow = 1
-                    iIndexRowPrev = 3
+                    ' The first row holding a value gets Row 1. Each later row holding a value
+                    ' takes the next number, and rows skipped as empty leave no gap: with row 3
+                    ' empty and rows 4 and 5 filled, those rows get Row 1 and Row 2.
+                    iIndexRow = 0
+                    iIndexRowPrev = 0
                     iCountRows = WordTableCur.Rows.Count
                     ' Data starts at row 3; rows 1 and 2 are headers.
                     For iIndexRowCur = 3 To iCountRows '-- первая строка - заголовок
@@ -383,8 +382,8 @@ Partial Public Class FrmLoadWord
                     '-- Таблица 2: "Трансши"
 
                     sNameTabCur = "TRANSH"
-                    iIndexRow = 1
-                    iIndexRowPrev = 5
+                    iIndexRow = 0
+                    iIndexRowPrev = 0
                     ' Tranche data starts at row 5.
                     iCountRows = WordTableCur.Rows.Count
                     '-- Определение наличия заполнения таблицы и если таковая есть, то заполнение ее.
@@ -466,10 +465,10 @@ Partial Public Class FrmLoadWord
 
                     '-- Таблица 2: "ф.2_р68"
 
-                    iIndexRow = 1
+                    iIndexRow = 0
                     ' F2_R68 data starts at row 4. Column 1 is never read, and no currency column
                     ' is appended.
-                    iIndexRowPrev = 4
+                    iIndexRowPrev = 0
                     iCountRows = WordTableCur.Rows.Count
                     '-- Определение наличия заполнения таблицы и если таковая есть, то заполнение ее.
                     For iIndexRowCur = 4 To iCountRows
@@ -564,8 +563,8 @@ Partial Public Class FrmLoadWord
 
                     '-- Таблица 2: "ф.2_р63"
 
-                    iIndexRow = 1
-                    iIndexRowPrev = 3
+                    iIndexRow = 0
+                    iIndexRowPrev = 0
                     iCountRows = WordTableCur.Rows.Count
                     '-- Определение наличия заполнения таблицы и если таковая есть, то заполнение ее.
                     For iIndexRowCur = 3 To iCountRows
@@ -693,10 +692,10 @@ Partial Public Class FrmLoadWord
 
                     '-- Таблица 2: "ф.2_р64"
 
-                    iIndexRow = 1
+                    iIndexRow = 0
                     ' Rows start at 4. The last column is free text, gathered into PS.F2_R64_USL
                     ' the same way as for F2_R63.
-                    iIndexRowPrev = 4
+                    iIndexRowPrev = 0
                     iCountRows = WordTableCur.Rows.Count
                     '-- Определение наличия заполнения таблицы и если таковая есть, то заполнение ее.
                     For iIndexRowCur = 4 To iCountRows
