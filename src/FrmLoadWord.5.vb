@@ -269,8 +269,8 @@ Partial Public Class FrmLoadWord
 
                     ' Rows 1 to 3 are not read, and a table with fewer than 4 rows adds nothing.
                     ' Row numbering restarts for each table.
-                    iCurRow = 1
-                    iLastRow = 4
+                    iCurRow = 0
+                    iLastRow = 0
                     For iRow As Integer = 4 To objTable1.Rows.Count
                         tb = False
 
@@ -297,7 +297,7 @@ Partial Public Class FrmLoadWord
                                 ' Row counts filled rows only, and it advances on the first column
                                 ' of each new row. Example: rows 4, 5 and 7 filled with 6 blank
                                 ' give Row 1, 2 and 3. If row 4 is blank and row 5 is the first
-                                ' filled row, row 5 gets Row 2.
+                                ' filled row, row 5 gets Row 1.
                                 If iLastRow <> iRow Then
                                     iCurRow = iCurRow + 1
                                     iLastRow = iRow
@@ -398,8 +398,8 @@ Partial Public Class FrmLoadWord
                     sTableForColumn = "TRANSH"
 
                     ' Rows 1 to 3 and column 1 are not read in the tranche table.
-                    iCurRow = 1
-                    iLastRow = 4
+                    iCurRow = 0
+                    iLastRow = 0
                     For iRow As Integer = 4 To objTable1_0.Rows.Count
                         tb = False
 
@@ -487,8 +487,8 @@ Partial Public Class FrmLoadWord
                     Dim objTable2_0 As Object = WordApp.Selection.Tables().Item(1)
 
                     ' Rows 1 and 2 and column 1 are not read in this table.
-                    iCurRow = 1
-                    iLastRow = 3
+                    iCurRow = 0
+                    iLastRow = 0
                     For iRow As Integer = 3 To objTable2_0.Rows.Count
                         tb = False
                         For iCol As Integer = 2 To objTable2_0.Columns.Count
@@ -606,8 +606,8 @@ Partial Public Class FrmLoadWord
                     Dim objTable2 As Object = WordApp.Selection.Tables().Item(1)
 
                     ' Rows 1 to 4 and column 1 are not read in the repayment schedule.
-                    iCurRow = 1
-                    iLastRow = 5
+                    iCurRow = 0
+                    iLastRow = 0
                     For iRow As Integer = 5 To objTable2.Rows.Count
                         tb = False
                         For iCol As Integer = 2 To objTable2.Columns.Count
