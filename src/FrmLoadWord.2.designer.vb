@@ -125,7 +125,7 @@ Partial Public Class FrmLoadWord
                 'SPR_CONFIRM
                 WordDoc.Bookmarks("bmTabSPR_CONFIRM").Select()
                 With WordApp.Selection.Tables.Item(1)
-                    mc_old = 1 : ir = 5
+                    mc_old = 0 : ir = 0
                     For dr = 5 To .Rows.Count
                         find = False
                         For dc = 1 To .Columns.Count
