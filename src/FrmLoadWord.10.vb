@@ -264,11 +264,18 @@ Partial Public Class FrmLoadWord
                             End Select
 
                             ' The total is taken after the blank-cell defaults above, so a row
-                            ' with SUMP 100 and an empty SUMK adds 100. CDec throws if the
-                            ' formatted text is not a number, and that exception propagates out of
-                            ' this function instead of it returning False.
+                            ' with SUMP 100 and an empty SUMK adds 100. Text that CDec cannot
+                            ' convert aborts the whole file with a message.
                             If sNameField = "SUMK" And dt_s.Trim.Length > 0 Then
-                                dcTotal_SumK = dcTotal_SumK + CDec(IMPORT_EXPORT_DATA.FormatSumAfterWord(dt_s))
+                                Try
+                                    dcTotal_SumK = dcTotal_SumK + CDec(IMPORT_EXPORT_DATA.FormatSumAfterWord(dt_s))
+                                Catch ex As System.Exception
+                                    Common.MsgError("Ошибка при разборе поля " + IMPORT_EXPORT_DATA.GetDescField(sNameField, sTable) + " из файла " + FileName + vbCrLf + ex.Message, Me.Text)
+                                    IMPORT_EXPORT_DATA.WriteError(Me.sw, "Ошибка при разборе поля " + IMPORT_EXPORT_DATA.GetDescField(sNameField, sTable) + " из файла " + FileName, ex.Message)
+                                    IMPORT_EXPORT_DATA.WriteTab(Me.sw)
+                                    IMPORT_EXPORT_DATA.WriteString(Me.sw, "Загрузка/проверка информации из " + FileName + " прервана.")
+                                    Exit Function
+                                End Try
                             End If
 
                             sNameTable = sTable
