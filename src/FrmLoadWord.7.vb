@@ -285,9 +285,17 @@ Partial Public Class FrmLoadWord
                             If sName.Trim.Length > 0 Then
                                 If sName = "SUMK" And sValue.Trim.Length > 0 Then
                                     ' The total runs over SUMK after the fallback, so a row with a
-                                    ' blank SUMK still counts its SUMP. CDec raises an exception
-                                    ' if the formatted text is not a number.
-                                    SPR_CONFIRM__TotalSum_SUMK = SPR_CONFIRM__TotalSum_SUMK + CDec(ChangeDecimalSymbol(FormatSumAfterWord(sValue)))
+                                    ' blank SUMK still counts its SUMP. Text that CDec cannot
+                                    ' convert aborts the whole file with a message.
+                                    Try
+                                        SPR_CONFIRM__TotalSum_SUMK = SPR_CONFIRM__TotalSum_SUMK + CDec(ChangeDecimalSymbol(FormatSumAfterWord(sValue)))
+                                    Catch ex As System.Exception
+                                        MsgError("Ошибка при разборе поля " & GetDescField(sName, sTable) & " из файла " & FileName + Chr(13) + Chr(10) + ex.Message, Me.Text)
+                                        WriteError(sw, "Ошибка при разборе поля " & GetDescField(sName, sTable) & " из файла " & FileName, ex.Message)
+                                        WriteTab(sw)
+                                        WriteString(sw, "Загрузка/проверка информации из " & FileName & " прервана.")
+                                        GoTo ExitFillArr
+                                    End Try
                                 End If
 
                                 sTable1 = sTable
