@@ -317,10 +317,18 @@ Partial Public Class FrmLoadWord
                             End Select
                             If wdNameField.Trim.Length > 0 Then
                                 ' SUMK is summed after the fallback above, so a row with a blank
-                                ' SUMK contributes its SUMP. CDec throws if the formatted text is
-                                ' not a number, and nothing in this function catches it.
+                                ' SUMK contributes its SUMP. Text that CDec cannot convert
+                                ' aborts the whole file with a message.
                                 If wdNameField = "SUMK" And wdValue.Trim.Length > 0 Then
-                                    wdTotalSumK += CDec(ChangeDecimalSymbol(FormatSumAfterWord(wdValue)))
+                                    Try
+                                        wdTotalSumK += CDec(ChangeDecimalSymbol(FormatSumAfterWord(wdValue)))
+                                    Catch ex As System.Exception
+                                        Common.MsgError("Ошибка при разборе поля " & GetDescField(wdNameField, sTable) & " из файла " & FileName & vbCrLf & ex.Message, Me.Text)
+                                        WriteError(sw, "Ошибка при разборе поля " & GetDescField(wdNameField, sTable) & " из файла " & FileName, ex.Message)
+                                        WriteTab(sw)
+                                        WriteString(sw, "Загрузка/проверка информации из " & FileName & " прервана.")
+                                        Exit Function
+                                    End Try
                                 End If
                                 wdTable = sTable
                                 ' The type is looked up in sTable whatever the bookmark, and the
