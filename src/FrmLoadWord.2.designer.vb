@@ -183,7 +183,16 @@ Partial Public Class FrmLoadWord
                                         N_SCHET = "PRIM_VBK"
 
                                 End Select
-                                If N_SCHET = "SUMK" And fCurrValue.Trim.Length > 0 Then mSUMK_Total = mSUMK_Total + CDec(ChangeDecimalSymbol(FormatSumAfterWord(fCurrValue)))
+                                If N_SCHET = "SUMK" And fCurrValue.Trim.Length > 0 Then
+                                    Try
+                                        mSUMK_Total = mSUMK_Total + CDec(ChangeDecimalSymbol(FormatSumAfterWord(fCurrValue)))
+                                    Catch ex As System.Exception
+                                        MsgError("Ошибка при разборе поля " & GetDescField(N_SCHET, sTable) & " из файла " & FileName & Chr(13) & Chr(10) & ex.Message, Me.Text)
+                                        WriteError(sw, "Ошибка при разборе поля " & GetDescField(N_SCHET, sTable) & " из файла " & FileName, ex.Message)
+                                        WriteTab(sw) : WriteString(sw, "Загрузка/проверка информации из " & FileName & " прервана.")
+                                        Exit Function
+                                    End Try
+                                End If
                                 C_SCHET = sTable
                                 C_SCHET_COLUMN_TYPE = GetTypeCurItemFromDBTable(N_SCHET, C_SCHET, N_SCHET_COLUMN_LENGTH, N_SCHET_COLUMN_ISNULL)
                                 If N_SCHET_COLUMN_LENGTH < 0 Then 'error type 
