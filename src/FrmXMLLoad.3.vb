@@ -80,11 +80,11 @@ Partial Public Class FrmXMLLoad
                 Load_PS(OnlyCheck)
             End If
         Catch ex As Exception
-            ' Execution continues after End Try even after an error, so the end-of-run steps below
-            ' also run for a failed load.
             WriteError(sw, "Загрузка/проверка информации прервана из-за ошибки:", ex.ToString)
             WriteLine(sw)
             CloseProtokol(OnlyCheck)
+            OpenProtokol()
+            Exit Sub
         Finally
             ' This runs on both success and failure, so the progress bar and cursor never stay in
             ' the busy state.
