@@ -101,7 +101,7 @@ Partial Public Class FrmMDI_DOGOVOR
 
 
                 Dim ref As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(maxNPP_SQL)
-                If ref.Status <> BCCAS.Security.ExecuteCommandStatus.Successful Then BCCAS.Message.Error("Ошибка чтения информации Контрактов и Договоров.", ref.Error, "Контракты (Договоры)")
+                If ref.Status <> BCCAS.Security.ExecuteCommandStatus.Successful Then BCCAS.Message.Error("Ошибка чтения информации Контрактов и Договоров.", ref.Error, "Контракты (Договоры)") : Exit Sub
                 ' A given dogID selects that contract. Otherwise the contract current before the reload
                 ' stays current while it is listed; else the row is chosen by type.
                 table.UpdateDataSource(ref.DT, type, New BCCAS.Data.PrimaryKey From {{"DOG_ID", If(dogID, currentDogID)}}, BCCAS.Data.UpdateSettings.All)
@@ -130,7 +130,7 @@ Partial Public Class FrmMDI_DOGOVOR
             maxNPP_SQL.Parameters.AddWithValue("@DOG_ID", MDI.CurrentID.DOG_ID)
 
             Dim ref As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(maxNPP_SQL)
-            If ref.Status <> BCCAS.Security.ExecuteCommandStatus.Successful Then BCCAS.Message.Error("Ошибка чтения информации Контракта (Договора) и его доп. соглашений.", ref.Error, "Контракты (Договоры)")
+            If ref.Status <> BCCAS.Security.ExecuteCommandStatus.Successful Then BCCAS.Message.Error("Ошибка чтения информации Контракта (Договора) и его доп. соглашений.", ref.Error, "Контракты (Договоры)") : Exit Sub
             tableNPP.UpdateDataSource(ref.DT, type, If(NPP.HasValue, New BCCAS.Data.PrimaryKey From {{"DOG_NPP", NPP}}, Nothing))
             AutoSizeBottomTable()
         End If
