@@ -59,6 +59,7 @@ Public Class FrmMDI_IN_PART
             Dim qInPart = Security.Sql.ExecuteQuery(sqlInPart)
             If qInPart.Status <> Security.ExecuteCommandStatus.OK Then
                 Message.Error("Ошибка чтения информации Иностранных Контрагентов.", qInPart.Error, "Иностранные Контрагенты")
+                Exit Sub
             End If
             Dim rowsCount = qInPart.DT.Rows.Count
 
