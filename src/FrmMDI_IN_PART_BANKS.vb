@@ -61,7 +61,7 @@ Public Class FrmMDI_IN_PART_BANKS
 
             Dim executeInfo As Security.ExecuteQueryInfo = Sql.ExecuteQuery(cmd)
             If executeInfo.Status <> ExecuteCommandStatus.Success Then _
-                Message.Error("Ошибка чтения информации Банков Иностранного Контрагента.", executeInfo.Error, "Банки Иностранного Контрагента")
+                Message.Error("Ошибка чтения информации Банков Иностранного Контрагента.", executeInfo.Error, "Банки Иностранного Контрагента") : Exit Sub
 
             'Обновляем таблицу
             banksTable.UpdateDataSource(executeInfo.DT, type, If(inPartBankID.HasValue, New Data.PrimaryKey From {{"IN_PART_BANK_ID", inPartBankID}}, Nothing), Data.UpdateSettings.Default)
