@@ -206,6 +206,7 @@ Partial Public Class FrmMDI_OPLATA
             Dim result As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(command)
             If result.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then ' Ошибка чтения информации
                 BCCAS.Message.Error("Ошибка чтения информации Платежей.", result.Error, "Платежи")
+                Exit Sub
             End If
             '-------------------------------------------------------------------------------------------
             CType(VK.FFrmMain.GetMDIForm(MDI.MDIForm.Oplata), MDI.IMDI).Table.UpdateDataSource(result.DT, type, If(oplID.HasValue, New PrimaryKey From {{"OPL_ID", oplID}}, Nothing), CType(1, UpdateSettings))
