@@ -48,7 +48,7 @@ Public Class FrmMDI_RESIDENTS
       ' default.
       If cmbGroups.SelectedValue <> -1 Then cmd.Parameters.AddWithValue("@GROUP_ID", cmbGroups.SelectedValue)
       Dim info = Sql.ExecuteQuery(cmd)
-      If info.Status <> ExecuteCommandStatus.Success Then Message.Error("Ошибка чтения информации о Клиентах Банка.", info.Error, "Клиенты Банка")
+      If info.Status <> ExecuteCommandStatus.Success Then Message.Error("Ошибка чтения информации о Клиентах Банка.", info.Error, "Клиенты Банка") : Exit Sub
 
       ' The combo is hidden while it is rebound. Both exits below make it visible again, including
       ' the empty result.
