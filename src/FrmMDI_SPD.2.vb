@@ -70,6 +70,7 @@ Partial Public Class FrmMDI_SPD
         Dim qeSPD As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmd)
         If qeSPD.Status <> BCCAS.Security.ExecuteCommandStatus.Complete Then
             BCCAS.Message.Error("Ошибка чтения информации СПД.", qeSPD.Error, "СПД")
+            Exit Sub
         End If
 
         ' The certificate row to reselect is keyed on both PS_ID and SPR_ID. Without sprID no key
@@ -114,6 +115,7 @@ Partial Public Class FrmMDI_SPD
         Dim qePD As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmd)
         If qePD.Status <> BCCAS.Security.ExecuteCommandStatus.Complete Then
             BCCAS.Message.Error("Ошибка чтения информации строк СПД.", qePD.Error, "СПД")
+            Exit Sub
         End If
 
         _gridPD.UpdateDataSource(qePD.DT, type, If(Not pdID Is Nothing, New BCCAS.Data.PrimaryKey() From {
