@@ -78,6 +78,7 @@ Partial Public Class FrmMDI_SVO
     Dim qinf As Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmd)
     If qinf.Status <> Security.ExecuteCommandStatus.OK Then
       Message.Error("Ошибка чтения информации СВО.", qinf.Error, "СВО")
+      Exit Sub
     End If
 
     ' A requested sprID becomes the key of the row to reselect after reload; without one, the row
