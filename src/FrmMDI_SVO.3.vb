@@ -24,7 +24,7 @@ Partial Public Class FrmMDI_SVO
 
         'Запрос: формирование набора записей
         Dim info = BCCAS.Security.Sql.ExecuteQuery(cmd)
-        If info.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка чтения информации строк СВО.", info.Error, "СВО")
+        If info.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка чтения информации строк СВО.", info.Error, "СВО") : Exit Sub
 
         'Источник данных.
         tblVO.UpdateDataSource(info.DT, type, If(voID.HasValue, New BCCAS.Data.PrimaryKey() From {{"VO_ID", voID}}, Nothing), BCCAS.Data.UpdateSettings.AllowSetCurrentRow)
