@@ -55,7 +55,7 @@ Public Class FrmMDI_THIRD_PARTY : Implements IMDI
                 command.Parameters.AddWithValue("@RESIDENT_ID", CurrentID.RESIDENT_ID)
 
                 Dim info As ExecuteQueryInfo = Sql.ExecuteQuery(command)
-                If info.Status <> 0 Then BCCAS.Message.Error("Ошибка чтения информации Третьих лиц.", info.Error, "Третьи лица")
+                If info.Status <> 0 Then BCCAS.Message.Error("Ошибка чтения информации Третьих лиц.", info.Error, "Третьи лица") : Exit Sub
                 ' When thirdPartyID is given, the grid positions on that key after reloading.
                 ' Otherwise no key is passed and the type alone decides the selection.
                 grid.UpdateDataSource(info.DT, type, If(thirdPartyID.HasValue, New PrimaryKey From {{"THIRD_PARTY_ID", thirdPartyID}}, Nothing), UpdateSettings.Default)
