@@ -110,7 +110,7 @@ Partial Public Class FrmMDI_UK
             End If
 
             Dim query As ExecuteQueryInfo = Sql.ExecuteQuery(cmdSelect)
-            If query.Status <> ExecuteCommandStatus.Success Then Message.Error("Ошибка чтения информации Учтённых контрактов и договоров.", query.Error, "Учтённые контракты и договоры")
+            If query.Status <> ExecuteCommandStatus.Success Then Message.Error("Ошибка чтения информации Учтённых контрактов и договоров.", query.Error, "Учтённые контракты и договоры") : Exit Sub
 
             ' The combo is hidden while it is rebound and reset. Both exits below make it visible
             ' again.
