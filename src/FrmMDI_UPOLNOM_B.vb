@@ -41,7 +41,7 @@ Public Class FrmMDI_UPOLNOM_B
                 End Select
 
                 Dim result = Security.Sql.ExecuteQuery(sqlCmd)
-                If result.Status <> ExecuteCommandStatus.Success Then Message.Error("Ошибка чтения информации уполномоченных лиц Банка.", result.Error, "Уполномоченные лица Банка")
+                If result.Status <> ExecuteCommandStatus.Success Then Message.Error("Ошибка чтения информации уполномоченных лиц Банка.", result.Error, "Уполномоченные лица Банка") : Exit Sub
 
                 ' The key is passed only when an ID was given; otherwise the grid places the row
                 ' according to "type" alone.
