@@ -66,6 +66,7 @@ Public Class FrmMDI_UPOLNOM_R
                 Dim r As Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(sqlCmd)
                 If r.Status <> Security.ExecuteCommandStatus.Success Then
                     Message.Error("Ошибка чтения информации уполномоченных лиц Клиента Банка.", r.Error, "Уполномоченные лица Клиента Банка")
+                    Exit Sub
                 End If
                 ' Обновить данные в таблице
                 ' ----------------------------------------------------------------------------------------------------
