@@ -79,7 +79,7 @@ Public Class FrmMDI_VO
 
         'Выборка данных
         Dim Query As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(sqlCmd)
-        If Query.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка чтения информации ВО.", Query.Error, "Валютные операции")
+        If Query.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка чтения информации ВО.", Query.Error, "Валютные операции") : Exit Sub
         ' When voID is given, the grid is positioned on that VO_ID row; otherwise the current
         ' selection is kept.
         DirectCast(VK.FFrmMain.GetMDIForm(MDI.MDIForm.VO), MDI.IMDI).Table.UpdateDataSource(Query.DT, type, If(voID.HasValue, New BCCAS.Data.PrimaryKey From {{"VO_ID", voID}}, Nothing), BCCAS.Data.UpdateSettings.KeepSelection)
