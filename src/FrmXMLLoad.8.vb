@@ -133,12 +133,12 @@ Partial Public Class FrmXMLLoad
             End If
 
             ' This is reset so that OpenProtokol shows the file of the latest run.
-            strProtokolFileName = ""
+            strProtokolFileName = tbPathProtocol.Text.Trim
 
             ' Mid with the length as start position takes the last character. A separator is added
             ' only when the path does not already end with one.
             If Mid(tbPathProtocol.Text.Trim, tbPathProtocol.Text.Trim.Length, 1) <> "\" Then
-                strProtokolFileName = tbPathProtocol.Text.Trim & "\"
+                strProtokolFileName &= "\"
             End If
             ' The name is the folder plus yyyy.MM.dd_HHmmss plus _Load_xml_ASVKB.txt, so names
             ' sort in time order. Two runs in the same second get the same name.
