@@ -274,7 +274,7 @@ Partial Public Class FrmOplataD
                 ' Index 19 = "5" is the payer side. These messages report previous debits
                 ' (L_Str_Sum_Minus) or credits (L_Str_Sum_PS), depending on which way the loan
                 ' moves.
-                If cmbPS.Text.Trim.Substring(19, 1) = "5" Then 'п.п. плательщика 5Х;
+                If cmbPS.Text.Trim.Length >= 20 AndAlso cmbPS.Text.Trim.Substring(19, 1) = "5" Then 'п.п. плательщика 5Х;
                   Select Case L_Str_kodop
                     'кодов вида операции 40010, 40020
                     'кодов вида операции 99010 при значении поля 58 9 11= «1»;
@@ -316,7 +316,7 @@ Partial Public Class FrmOplataD
 
                 ' Index 19 = "6" is the receiver side, with the roles of debits and credits
                 ' reversed from the "5" side.
-                If cmbPS.Text.Trim.Substring(19, 1) = "6" Then 'п.п. получателя 6Х:
+                If cmbPS.Text.Trim.Length >= 20 AndAlso cmbPS.Text.Trim.Substring(19, 1) = "6" Then 'п.п. получателя 6Х:
                   Select Case L_Str_kodop
                     'кодов вида операции 41010, 41020
                     'кодов вида операции 99010 при значении поля 58 9 11= «2»;
