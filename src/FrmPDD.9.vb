@@ -167,7 +167,7 @@ Partial Public Class FrmPDD
             da.Fill(DS)
 
             ' The first table must have at least one row. Otherwise Rows(0) throws, and the Catch
-            ' branch lets the check pass.
+            ' branch fails the check.
             If IsDBNull(DS.Tables(0).Rows(0)("SUMK_PS")) Then
                 SUMK_PS = ""
             Else
@@ -202,6 +202,7 @@ Partial Public Class FrmPDD
             End Select
 
         Catch ex As Exception
+            OkGet = False
             Common.MsgError("Ошибка при выполнении процедуры SPR_CONFIRM_CHECK_SUMK." & vbCrLf _
                             & ex.ToString, Text)
         Finally
@@ -257,6 +258,7 @@ Partial Public Class FrmPDD
             End Select
 
         Catch ex As Exception
+            OkGet = False
             Common.MsgError("Ошибка при выполнении процедуры CHECK_D_END." & vbCrLf _
                             & ex.ToString, Text)
 
@@ -310,6 +312,7 @@ Partial Public Class FrmPDD
                     Exit Function
             End Select
         Catch ex As Exception
+            OkGet = False
             Common.MsgError("Ошибка при выполнении процедуры CHECK_D_CLOSE." & vbCrLf _
                             & ex.ToString, Text)
 
@@ -363,6 +366,7 @@ Partial Public Class FrmPDD
                     Exit Function
             End Select
         Catch ex As Exception
+            OkGet = False
             Common.MsgError("Ошибка при выполнении процедуры CHECK_D_PS." & vbCrLf _
                             & ex.ToString, Text)
 
