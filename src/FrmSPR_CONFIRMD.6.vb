@@ -94,6 +94,7 @@ Partial Public Class FrmSPR_CONFIRMD
             End If
 
         Catch ex As Exception
+            CHECK_SUMK_PS = False
             MsgError("Ошибка при выполнении процедуры SPR_CONFIRM_CHECK_SUMK." & ControlChars.NewLine & ex.ToString, Me.Text)
         Finally
             gConString.Close()
@@ -147,6 +148,7 @@ Partial Public Class FrmSPR_CONFIRMD
             End If
 
         Catch ex As Exception
+            CHECK_D_END_PS = False
             MsgError("Ошибка при выполнении процедуры CHECK_D_END." & ControlChars.NewLine & ex.ToString, Me.Text)
         Finally
             gConString.Close()
@@ -200,6 +202,7 @@ Partial Public Class FrmSPR_CONFIRMD
             End If
 
         Catch ex As Exception
+            CHECK_D_CLOSE_PS = False
             MsgError("Ошибка при выполнении процедуры CHECK_D_CLOSE." & ControlChars.NewLine & ex.ToString, Me.Text)
         Finally
             gConString.Close()
@@ -253,6 +256,7 @@ Partial Public Class FrmSPR_CONFIRMD
             End If
 
         Catch ex As Exception
+            CHECK_D_PS = False
             MsgError("Ошибка при выполнении процедуры CHECK_D_PS." & ControlChars.NewLine & ex.ToString, Me.Text)
         Finally
             gConString.Close()
