@@ -171,8 +171,8 @@ Partial Public Class FrmSPR_CONFIRMD_138I
                 SUM_CONFIRM_MINUS = sqlTab.Tables(0).Rows(0).Item("SUM_CONFIRM_MINUS").ToString
             End If
             RC = sqlTab.Tables(0).Rows(0).Item("RC")
-            ' Codes other than 0, 10 and 100 leave the result True. So does an exception, because
-            ' the Catch does not change REC_SUMK_PS. Code 100 is silent here and the caller shows
+            ' Codes other than 0, 10 and 100 leave the result True. An exception makes it False in
+            ' the Catch. Code 100 is silent here and the caller shows
             ' the warning; code 10 reports here and also returns False.
             Select Case RC
                 Case 0
@@ -185,6 +185,7 @@ Partial Public Class FrmSPR_CONFIRMD_138I
                     REC_SUMK_PS = False
             End Select
         Catch ex As Exception
+            REC_SUMK_PS = False
             MsgError("Ошибка при выполнении процедуры SPR_CONFIRM_CHECK_SUMK." + vbNewLine + ex.ToString, Me.Text)
         Finally
             Common.gConString.Close()
@@ -229,6 +230,7 @@ Partial Public Class FrmSPR_CONFIRMD_138I
                     REC_D_END = False
             End Select
         Catch ex As Exception
+            REC_D_END = False
             MsgError("Ошибка при выполнении процедуры CHECK_D_END." + vbNewLine + ex.ToString, Me.Text)
         Finally
             Common.gConString.Close()
@@ -272,6 +274,7 @@ Partial Public Class FrmSPR_CONFIRMD_138I
                     REC_D_CLOSE = False
             End Select
         Catch ex As Exception
+            REC_D_CLOSE = False
             MsgError("Ошибка при выполнении процедуры CHECK_D_CLOSE." + vbNewLine + ex.ToString, Me.Text)
         Finally
             Common.gConString.Close()
@@ -316,6 +319,7 @@ Partial Public Class FrmSPR_CONFIRMD_138I
                     REC_D_PS = False
             End Select
         Catch ex As Exception
+            REC_D_PS = False
             MsgError("Ошибка при выполнении процедуры CHECK_D_PS." + vbNewLine + ex.ToString, Me.Text)
         Finally
             Common.gConString.Close()
