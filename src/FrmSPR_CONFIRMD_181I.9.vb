@@ -107,7 +107,7 @@ Partial Public Class FrmSPR_CONFIRMD_181I
     End Sub
 
     ''' <summary>
-    ''' Returns True unless the procedure reports code 10 or 100. Any other code, or an exception,
+    ''' Returns True unless the procedure reports code 10 or 100, or the call fails. Any other code
     ''' leaves the initial True, so the operation is not blocked. The three ByRef outputs stay as
     ''' passed in if the call fails before they are read.
     ''' </summary>
@@ -185,6 +185,7 @@ Partial Public Class FrmSPR_CONFIRMD_181I
                     Exit Function
             End Select
         Catch ex As Exception
+            CHECK_SUMK_PS = False
             MsgError("Ошибка при выполнении процедуры SPR_CONFIRM_CHECK_SUMK." & vbCrLf & ex.ToString, Me.Text)
         Finally
             ' gConString is shared by every check, so it is closed here whether Fill succeeded or
@@ -232,6 +233,7 @@ Partial Public Class FrmSPR_CONFIRMD_181I
                     CHECK_D_END_PS = False
             End Select
         Catch ex As Exception
+            CHECK_D_END_PS = False
             MsgError("Ошибка при выполнении процедуры CHECK_D_END." & vbCrLf & ex.ToString, Me.Text)
         Finally
             gConString.Close()
@@ -276,6 +278,7 @@ Partial Public Class FrmSPR_CONFIRMD_181I
                     CHECK_D_CLOSE_PS = False
             End Select
         Catch ex As Exception
+            CHECK_D_CLOSE_PS = False
             MsgError("Ошибка при выполнении процедуры CHECK_D_CLOSE." & vbCrLf & ex.ToString, Me.Text)
         Finally
             gConString.Close()
@@ -321,6 +324,7 @@ Partial Public Class FrmSPR_CONFIRMD_181I
                     CHECK_D_PS = False
             End Select
         Catch ex As Exception
+            CHECK_D_PS = False
             MsgError("Ошибка при выполнении процедуры CHECK_D_PS." & vbCrLf & ex.ToString, Me.Text)
         Finally
             gConString.Close()
