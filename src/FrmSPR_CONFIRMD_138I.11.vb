@@ -139,7 +139,7 @@ Partial Public Class FrmSPR_CONFIRMD_138I
     ' Проверка на наличие у ПС добавлений по валютному контролю одновременно с существующим D_OZHID
     Private Function Check_D_OZHID_D_END(ByRef sD_END As String) As Boolean
         ' Returns True only for RC 0 and False for RC 10 or 100, with a message only for 10. Any
-        ' other RC, or an exception (including an empty result), leaves the default True. sD_END
+        ' other RC leaves the default True; an exception (including an empty result) gives False. sD_END
         ' is set only when a row was read: "" for a NULL D_END, otherwise dd.MM.yyyy.
         Dim ds As New DataSet
         Dim da As SqlClient.SqlDataAdapter
@@ -182,6 +182,7 @@ Partial Public Class FrmSPR_CONFIRMD_138I
             End Select
 
         Catch ex As Exception
+            Check_D_OZHID_D_END = False
             MsgError("Ошибка при выполнении процедуры CHECK_D_OZHID_D_END." + vbCrLf + ex.ToString, Me.Text)
         Finally
             gConString.Close()
