@@ -84,7 +84,7 @@ Partial Public Class FrmSPR_CONFIRMD_181I
     ''' <summary>
     ''' Checks the expected date against the term of the selected passport. Returns True when the
     ''' check passes and False when it fails. sD_END receives the end date as dd.MM.yyyy, or "" when
-    ''' the procedure returns no end date. If an exception occurs, only a message is shown, True is
+    ''' the procedure returns no end date. If an exception occurs, a message is shown, False is
     ''' returned and sD_END may be left unchanged.
     ''' </summary>
     Private Function Check_D_OZHID_D_END(ByRef sD_END As String) As Boolean
@@ -116,7 +116,7 @@ Partial Public Class FrmSPR_CONFIRMD_181I
             cmd.SelectCommand.CommandTimeout = gCommandTimeout
             cmd.Fill(ds)
             ' Assumes the procedure returns at least one row. An empty result throws, lands in
-            ' Catch and the check still passes.
+            ' Catch and the check fails.
             If IsDBNull(ds.Tables(0).Rows(0).Item("D_END")) Then 'если D_END IS NULL
                 sD_END = ""
             Else
@@ -136,6 +136,7 @@ Partial Public Class FrmSPR_CONFIRMD_181I
             End Select
 
         Catch ex As Exception
+            Check_D_OZHID_D_END = False
             MsgError("Ошибка при выполнении процедуры CHECK_D_OZHID_D_END." & vbCrLf & ex.ToString, Text)
         Finally
             gConString.Close()
