@@ -8,8 +8,8 @@ Partial Public Class FrmSPR_CONFIRM_VBKD
 
     Private Function Check_D_OZHID_D_END(ByRef sD_END As String) As Boolean
 
-        ' Only RC 10 and RC 100 make the check fail. RC 0, any other RC, and an exception (after
-        ' its message) all leave the result True.
+        ' RC 10, RC 100 and an exception (after its message) make the check fail. RC 0 and any
+        ' other RC leave the result True.
         Check_D_OZHID_D_END = True
         Dim DS As New DataSet
         Dim SQLquery As String
@@ -31,7 +31,7 @@ Partial Public Class FrmSPR_CONFIRM_VBKD
             SDA.Fill(DS)
 
             ' This expects at least one row in the first result table. An empty result throws and
-            ' ends up in the Catch below, which returns True.
+            ' ends up in the Catch below, which returns False.
             If IsDBNull(DS.Tables(0).Rows(0)("D_END")) Then
                 sD_END = ""
             Else
@@ -52,6 +52,7 @@ Partial Public Class FrmSPR_CONFIRM_VBKD
                     Exit Function
             End Select
         Catch ex As Exception
+            Check_D_OZHID_D_END = False
             Common.MsgError("Ошибка при выполнении процедуры CHECK_D_OZHID_D_END." + Chr(13) + Chr(10) + ex.ToString, Me.Text)
         Finally
             Common.gConString.Close()
