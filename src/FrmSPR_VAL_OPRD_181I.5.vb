@@ -16,8 +16,8 @@ Partial Public Class FrmSPR_VAL_OPRD_181I
         Dim DS As New DataSet
         Dim DA As SqlDataAdapter
 
-        ' Starts as True, so an exception caught below, or a return code other than 10 or 100,
-        ' leaves the result True.
+        ' Starts as True, so a return code other than 10 or 100 leaves the result True; an
+        ' exception caught below sets it False.
         Check_DATE_and_D_END = True
 
         Try
@@ -72,6 +72,7 @@ Partial Public Class FrmSPR_VAL_OPRD_181I
             Exit Function
 
         Catch ex As Exception
+            Check_DATE_and_D_END = False
             MsgError("Ошибка при выполнении процедуры Check_DATE_and_D_END." + vbCrLf + ex.ToString, Me.Text)
         Finally
             ' Closes the shared connection whether the call succeeded or failed.
