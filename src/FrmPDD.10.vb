@@ -156,7 +156,7 @@ Partial Public Class FrmPDD
                 e.DrawBackground()
             End If
 
-            Dim brush As SolidBrush = New SolidBrush(Color.Black)
+            Dim brush As SolidBrush = Nothing
 
             ' DroppedDown is a Boolean, and in a bitwise And True acts as all bits set and False
             ' as zero. The test is therefore nonzero only for the selected item while the list is
@@ -170,6 +170,7 @@ Partial Public Class FrmPDD
             End If
 
             e.Graphics.DrawString(cmbPS.Items(e.Index).ToString(), cmbPS.Font, brush, e.Bounds.X, e.Bounds.Y + 1)
+            brush.Dispose()
         End If
 
     End Sub
