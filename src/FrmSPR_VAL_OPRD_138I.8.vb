@@ -206,7 +206,7 @@ Partial Public Class FrmSPR_VAL_OPRD_138I
         If e.Index > -1 Then
             If Me.cmbPS.DroppedDown Then e.DrawBackground()
 
-            Dim br As Brush = New SolidBrush(Color.Black)
+            Dim br As Brush = Nothing
             If (e.State And DrawItemState.Selected) And Me.cmbPS.DroppedDown Then
                 br = New SolidBrush(Color.White)
             Else
@@ -217,6 +217,7 @@ Partial Public Class FrmSPR_VAL_OPRD_138I
                 End If
             End If
             e.Graphics.DrawString(Me.cmbPS.Items(e.Index).ToString(), Me.cmbPS.Font, br, e.Bounds.X, e.Bounds.Y + 1)
+            br.Dispose()
         End If
     End Sub
 
