@@ -188,7 +188,7 @@ Partial Public Class FrmSPR_VAL_OPRD_181I
             ' The background is painted only while the list is open, so the closed box shows the
             ' text over the control's own background.
             If cmbPS.DroppedDown = True Then e.DrawBackground()
-            Dim MyBrush As Brush = New SolidBrush(Color.Black)
+            Dim MyBrush As Brush = Nothing
             ' DroppedDown is a Boolean, which VB's And turns into -1 (all bits set) when True and
             ' 0 when False. So while the list is open the test keeps the Selected bit and a
             ' highlighted row is drawn white. While it is closed the mask is 0 and no row is
@@ -206,6 +206,7 @@ Partial Public Class FrmSPR_VAL_OPRD_181I
                 End If
             End If
             e.Graphics.DrawString(cmbPS.Items(e.Index).ToString(), cmbPS.Font, MyBrush, e.Bounds.X, e.Bounds.Y + 1)
+            MyBrush.Dispose()
         End If
     End Sub
 
