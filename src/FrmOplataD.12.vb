@@ -120,8 +120,12 @@ Partial Public Class FrmOplataD
                     Exit Function
                 End If
             Catch ex As Exception
-                ' A text that CDbl cannot convert ends the check as failed, without a message or a
-                ' change of focus.
+                ' A text that CDbl cannot convert ends the check as failed, with the same message
+                ' and focus as a value of zero or less.
+                Beep()
+                MsgBox("Некорректное значение суммы.", MsgBoxStyle.Exclamation, Me.Text)
+                tabOPLATA_D.SelectedTab = tabOPLATA
+                Me.tbSUMP.Focus()
                 Check = False
                 Exit Function
             End Try
@@ -154,6 +158,10 @@ Partial Public Class FrmOplataD
                     Exit Function
                 End If
             Catch ex As Exception
+                Beep()
+                MsgBox("Некорректное значение суммы.", MsgBoxStyle.Exclamation, Me.Text)
+                tabOPLATA_D.SelectedTab = tabOPLATA
+                Me.tbSUMK.Focus()
                 Check = False
                 Exit Function
             End Try
