@@ -197,6 +197,9 @@ Partial Public Class FrmSPR_CONFIRMD
                     Exit Function
                 End If
             Catch ex As Exception
+                Beep()
+                MsgBox("Некорректное значение суммы.", MsgBoxStyle.Exclamation, Text)
+                tbSUMP.Focus()
                 Exit Function
             End Try
         End If
@@ -224,6 +227,9 @@ Partial Public Class FrmSPR_CONFIRMD
                     Exit Function
                 End If
             Catch ex As Exception
+                Beep()
+                MsgBox("Некорректное значение суммы.", MsgBoxStyle.Exclamation, Text)
+                tbSUMK.Focus()
                 Exit Function
             End Try
             If tbKKURS.Text.Trim.Length = 0 Then
