@@ -465,6 +465,10 @@ Partial Public Class FrmSPR_VAL_OPRD_138I
                     Exit Function
                 End If
             Catch ex As Exception
+                Beep()
+                MsgBox("Некорректное значение суммы.", MsgBoxStyle.Exclamation, Me.Text)
+                TabSPR_VAL_OPR.SelectedTab = TabOSNOV
+                tbSUMP.Focus()
                 Exit Function
             End Try
             If cmbVALK.Text.Trim.Length = 0 Then
