@@ -347,7 +347,7 @@ Partial Public Class FrmSPR_CONFIRMD_138I
     ''' other text to "1".
     ''' </summary>
     Private Sub MakePrimVBK()
-        tbPRIM_VBK_Full.Text = VK.MakePRIM_VBK(cmbKODD.Text, tbD_DOC.Text.Trim, If(Me.LN_PS.Text.Length > 0, Me.LN_PS.Text.Trim.Substring(19, 1), ""), If(Me.tbPR_N_RAZDEL_VBK.Text = "III.II", "2", "1"), Me.tbPRIM_VBK.Text.Trim, Me.chkPR_911.Checked, Me.chkPR_134.Checked, If(tbPR_DU.Text.Length > 0, tbPR_DU.Text.Substring(0, 1), ""), If(tbPR1_DU.Text.Length > 0, tbPR1_DU.Text.Substring(0, 2), ""), Me.tbVEKSEL.Text, False, False, "", "", "", "", "", "", "", "")
+        tbPRIM_VBK_Full.Text = VK.MakePRIM_VBK(cmbKODD.Text, tbD_DOC.Text.Trim, If(Me.LN_PS.Text.Length > 0, Me.LN_PS.Text.Trim.Substring(19, 1), ""), If(Me.tbPR_N_RAZDEL_VBK.Text = "III.II", "2", "1"), Me.tbPRIM_VBK.Text.Trim, Me.chkPR_911.Checked, Me.chkPR_134.Checked, If(tbPR_DU.Text.Length > 0, tbPR_DU.Text.Substring(0, 1), ""), If(tbPR1_DU.Text.Length > 0, tbPR1_DU.Text.Substring(0, Math.Min(2, tbPR1_DU.Text.Length)), ""), Me.tbVEKSEL.Text, False, False, "", "", "", "", "", "", "", "")
     End Sub
 
     Private Sub tbPRIM_VBK_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbPRIM_VBK.TextChanged
