@@ -512,7 +512,7 @@ Partial Public Class FrmSPR_CONFIRMD_181I
                                                                Me.chkPR_911.Checked, _
                                                                Me.chkPR_134.Checked, _
                                                                If(Me.tbPR_DU.Text.Length > 0, Me.tbPR_DU.Text.Substring(0, 1), ""), _
-                                                               If(Me.tbPR1_DU.Text.Length > 0, Me.tbPR1_DU.Text.Substring(0, 2), ""), _
+                                                               If(Me.tbPR1_DU.Text.Length > 0, Me.tbPR1_DU.Text.Substring(0, Math.Min(2, Me.tbPR1_DU.Text.Length)), ""), _
                                                                Me.tbVEKSEL.Text, _
                                                                Me.chkPR_PROC_PLAT.Checked, _
                                                                Me.chkPR_NEVOZVR.Checked, _
