@@ -426,7 +426,9 @@ Partial Public Class FrmOplataD
                 ' CountViolations receives the list dialog's DialogResult as an integer (None 0,
                 ' OK 1, Cancel 2). The returned value therefore reflects how that form was closed,
                 ' not a tally of the flags set above.
-                CountViolations = (New FrmListViolations_SVO_OPLATA With {.NameFormFrom = Me.Name}).ShowDialog()
+                Using FrmResult As New FrmListViolations_SVO_OPLATA With {.NameFormFrom = Me.Name}
+                    CountViolations = FrmResult.ShowDialog()
+                End Using
             End If
 
         Catch ex As Exception
