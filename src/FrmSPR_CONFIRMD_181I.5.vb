@@ -294,6 +294,7 @@ Partial Public Class FrmSPR_CONFIRMD_181I
                 With New FrmListViolations_SPR_CONFIRM
                     .NameFormFrom = Me.Name
                     CheckSPR_CONFIRMViolations = .ShowDialog()
+                    .Dispose()
                 End With
             End If
         Catch ex As Exception
