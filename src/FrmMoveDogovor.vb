@@ -385,9 +385,10 @@ Public Class FrmMoveDogovor
     End Sub
 
     Private Sub bClearFiltr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClearFiltr.Click
-        ' Index 0 is the «< все >» group. Changing it reloads clients, which resets the client
-        ' filter too.
+        ' Index 0 is the «< все >» group. Changing it reloads clients. The client is reset
+        ' directly too, because no group change is raised when the group is already at «< все >».
         cmbGroup.SelectedIndex = 0
+        cmbResident.SelectedIndex = 0
         tbD_DOPSOGL_FROM.Text = ""
         tbD_DOPSOGL_TO.Text = ""
         cbD_END.Checked = False
