@@ -58,6 +58,8 @@ Partial Public Class FrmOTCHET_PS_EXCEL
                 & " @KVALK              = " & IIf(cmbKVALK.Text.Trim.Length = 0, "NULL", "'" & Trim(cmbKVALK.Text).Replace("'", "''") & "'").ToString & ", " _
                 & " @D_CALC_BEG         = " & IIf(txtD_CALC.Text.Trim.Length = 0, "NULL", Common.FormatDateForSQL(Trim(txtD_CALC.Text))).ToString & ", " _
                 & " @D_CALC_END         = " & IIf(txtD_CALC_END.Text.Trim.Length = 0, "NULL", Common.FormatDateForSQL(Trim(txtD_CALC_END.Text))).ToString
+        Dim oExcel As Object = Nothing
+        Dim prevCulture As Globalization.CultureInfo = Thread.CurrentThread.CurrentCulture
         Try
             DS_local.Reset()
             DS_local.Clear()
@@ -75,7 +77,6 @@ Partial Public Class FrmOTCHET_PS_EXCEL
                 Exit Sub
             End If
             ' Microsoft Excel
-            Dim oExcel As Object
             Try
                 oExcel = CreateObject("Excel.Application")
             Catch oError As Exception
@@ -100,6 +101,7 @@ Partial Public Class FrmOTCHET_PS_EXCEL
                     Message.Information("Количество строк, возвращенных запросом, превышает 65 536." & vbNewLine _
                                          & "MS Excel имеет ограничение - не более 65 536 строк." & vbNewLine _
                                          & "Укажите дополнительные условия для уменьшения количества строк, возвращаемых запросом.", Me.Text)
+                    oExcel.Quit()
                     Exit Sub
                 End If
             End If
@@ -262,9 +264,16 @@ Partial Public Class FrmOTCHET_PS_EXCEL
 
         Catch ex As Exception
             MsgError("Ошибка при выполнении хранимой процедуры PS_RPT_PS_WORK." & vbNewLine & ex.ToString, Me.Text)
+            If oExcel IsNot Nothing Then
+                Try
+                    oExcel.DisplayAlerts = False
+                    oExcel.Quit()
+                Catch
+                End Try
+            End If
             Exit Sub
         Finally
-
+            Thread.CurrentThread.CurrentCulture = prevCulture
             gConString.Close()
 
         End Try
