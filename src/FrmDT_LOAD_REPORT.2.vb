@@ -703,6 +703,7 @@ Partial Public Class FrmDT_LOAD_REPORT
 		' Excel is shown only after everything is filled in, so the user never sees a partly built
 		' sheet. The workbook is not saved here; it stays open in Excel for the user.
 		objApp.Visible = True
+		Threading.Thread.CurrentThread.CurrentCulture = myculture
 
 	End Sub
 
