@@ -621,6 +621,7 @@ Partial Public Class FrmSF_LOAD_REPORT
         ' Excel is made visible only after all data and formatting are in place. The workbook is
         ' left open and unsaved for the user to handle.
         oXL.Visible = True
+        Thread.CurrentThread.CurrentCulture = cultureInfo
     End Sub
 
 End Class
