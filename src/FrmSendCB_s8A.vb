@@ -403,6 +403,7 @@ Public Class FrmSendCB_s8A
         Worksheet.Range(c & (row - 1).ToString(), amax & (cnt + row - 1).ToString()).Columns.AutoFit()
 
         exApp.Visible = True
+        System.Threading.Thread.CurrentThread.CurrentCulture = CultureInfo
     End Sub
 
 #End Region
