@@ -245,10 +245,11 @@ Public Class FrmSendCB_s10a
             Exit Sub
         End If
 
+        Dim cuFor As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
         Dim dtFor As Globalization.DateTimeFormatInfo = Threading.Thread.CurrentThread.CurrentCulture.DateTimeFormat
         Dim nmFor As Globalization.NumberFormatInfo = Threading.Thread.CurrentThread.CurrentCulture.NumberFormat
         ' Excel calls run under en-US culture, with the user's date and number formats copied in.
-        ' The thread keeps this culture after the method returns.
+        ' The thread's own culture is put back once the workbook is shown.
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
         Threading.Thread.CurrentThread.CurrentCulture.DateTimeFormat = dtFor
         Threading.Thread.CurrentThread.CurrentCulture.NumberFormat = nmFor
@@ -378,6 +379,7 @@ Public Class FrmSendCB_s10a
 
         ' Excel is left open for the user, and the workbook is not saved here.
         x.Visible = True
+        Threading.Thread.CurrentThread.CurrentCulture = cuFor
     End Sub
 
     Private Sub btnPreview_Click(sender As Object, e As EventArgs) Handles btnPreview.Click
