@@ -518,6 +518,7 @@ Partial Public Class FrmVK_INFORMER
         ' Excel is only shown once the sheet is complete. The workbook is not saved here and is
         ' left open for the user.
         XLS.Visible = True
+        Threading.Thread.CurrentThread.CurrentCulture = cultInfo
     End Sub
 
 End Class
