@@ -511,6 +511,7 @@ Partial Public Class FrmSPR_VAL_OPRD
 
         FrmGrid.Tag = "List_KODOP"
         FrmGrid.ShowDialog()
+        FrmGrid.Dispose()
 
         If Common.sKOD.Trim.Length > 0 Then
             cmbKODOP.Text = Common.sKOD
