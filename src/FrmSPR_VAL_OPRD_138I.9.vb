@@ -139,6 +139,7 @@ Partial Public Class FrmSPR_VAL_OPRD_138I
 
         frmVIDOP.Tag = "List_KODOP"
         frmVIDOP.ShowDialog()
+        frmVIDOP.Dispose()
 
         If (Common.sKOD.Trim.Length > 0) Then
             Me.cmbKODOP.Text = Common.sKOD
