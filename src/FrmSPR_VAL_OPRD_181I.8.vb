@@ -53,6 +53,7 @@ Partial Public Class FrmSPR_VAL_OPRD_181I
         End If
         fKODOP.Tag = "List_KODOP"
         fKODOP.ShowDialog()
+        fKODOP.Dispose()
         If sKOD.Trim.Length > 0 Then
             cmbKODOP.Text = sKOD
             tbKODOP.Text = KodopName(sKOD)
