@@ -455,7 +455,7 @@ Partial Public Class FrmPereofAllPS
                 If cmbResidents.SelectedIndex > 0 Then r = DS_Residents.Tables(0).Rows(cmbResidents.SelectedIndex - 1)("RESIDENT_ID").ToString
                 ' Empty strings for client and group mean no filter on that field.
                 FillListPS(r, ds, pD_BEG_PEREOF, pD_END_PEREOF, g)
-                gridPS.UpdateDataSource(ds.Tables(0))
+                If ds IsNot Nothing Then gridPS.UpdateDataSource(ds.Tables(0))
             End If
 
             'Разрешаем отметки в гриде УК
