@@ -501,7 +501,7 @@ Partial Public Class FrmCloseAllPS
 
         FillListPS(strRESIDENT_ID, "", tbl, strGROUP_ID, strN_PS_C, strN_PS_PO, str90, str2KT, iDayDolg)
 
-        gridPS.UpdateDataSource(tbl.Tables(0))
+        If tbl IsNot Nothing Then gridPS.UpdateDataSource(tbl.Tables(0))
     End Sub
 
     Private Sub chkUseDOC_PRED_CheckedChanged(sender As Object, e As EventArgs) Handles chkUseDOC_PRED.CheckedChanged
