@@ -126,8 +126,8 @@ Partial Public Class FrmTransferInformationCl_to_Cl
         End With
 
         Dim eqUK As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmdUK)
-        ' A true Status means the query failed. On failure the grid keeps its previous rows.
-        If eqUK.Status Then : BCCAS.Message.Error("Ошибка чтения информации Учтённых контрактов и договоров.", eqUK.Error, Me.Text) : Return
+        ' A true Status means the query failed. On failure the grid is emptied.
+        If eqUK.Status Then : GridUK.UpdateDataSource(New DataTable()) : BCCAS.Message.Error("Ошибка чтения информации Учтённых контрактов и договоров.", eqUK.Error, Me.Text) : Return
         Else : GridUK.UpdateDataSource(eqUK.DT)
         End If
     End Sub
