@@ -977,6 +977,7 @@ Public Class Frm4498U_ES
         If frm.ShowDialog = DialogResult.OK Then
             Me.tbNAMEB.Text = frm.NameBank
         End If
+        frm.Dispose()
     End Sub
 
     Private Function GetReportPeriodAsText() As String
