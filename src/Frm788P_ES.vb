@@ -847,6 +847,7 @@ Public Class Frm788P_ES
         If fr.ShowDialog = System.Windows.Forms.DialogResult.OK Then
             tbNAMEB.Text = fr.NameBank
         End If
+        fr.Dispose()
     End Sub
 
     Private Sub tbEMAIL_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tbEMAIL.KeyDown
