@@ -1036,6 +1036,7 @@ ExitSub:
         If frm_Select_NAMEB.ShowDialog() = Windows.Forms.DialogResult.OK Then
             tbNAMEB.Text = frm_Select_NAMEB.NameBank
         End If
+        frm_Select_NAMEB.Dispose()
     End Sub
 
     Private Sub tbEMAIL_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tbEMAIL.KeyDown
