@@ -169,6 +169,7 @@ Partial Public Class FrmUK_Contract
         If f.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             tbNAMEB_OFORM.Text = f.NameBank
         End If
+        f.Dispose()
     End Sub
 
     'Сделать полужирным поле при выборе
