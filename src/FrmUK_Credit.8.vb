@@ -332,6 +332,7 @@ Partial Public Class FrmUK_Credit
         If b.ShowDialog = Windows.Forms.DialogResult.OK Then
             tbNAMEB_OFORM.Text = b.NameBank
         End If
+        b.Dispose()
     End Sub
     ''' <summary>
     ''' The list is shown in regular type while open; the chosen value is shown in bold once it
