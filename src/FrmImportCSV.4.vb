@@ -605,8 +605,9 @@ Partial Public Class FrmImportCSV
             strERROR_MSG = sql_com.Parameters("@ERROR_MSG").Value
         Catch ex As Exception
             ' Any exception from opening the connection, building parameters or executing is shown
-            ' to the user here and is not rethrown.
+            ' to the user here and is not rethrown. Code 10 marks the row as not loaded.
             MsgError("  Ошибка при загрузке данных   " & vbCrLf & ex.Message.ToString)
+            ValOpr_to_SQL = 10
 
         Finally
             ' This runs on every path out of the Try, including Exit Try and Exit Function. Close
