@@ -701,9 +701,10 @@ Step_KODD:
 Exit_Try_PD_to_SQL:
 
         Catch ex As Exception
-            ' Exceptions are shown to the user through MsgError and are not turned into a
-            ' result code. RET keeps whatever value it held when the exception was raised.
+            ' Exceptions are shown to the user through MsgError, and code 10 marks the row as
+            ' not loaded.
             MsgError("  Ошибка при загрузке данных   " + vbNewLine + ex.ToString)
+            RET = 10
         Finally
             gConString.Close()
         End Try
