@@ -876,9 +876,10 @@ Partial Public Class FrmImportCSV
             strERROR_MSG = CType(mySQLcmd.Parameters.Item("@ERROR_MSG").Value, String)
 
         Catch ex As Exception
-            ' The exception is not rethrown. The caller sees only the returned code, which stays 0
-            ' unless @RC was already read, plus this message naming row intI.
+            ' The exception is not rethrown. The caller sees the returned code 10, which marks the
+            ' row as not loaded, plus this message naming row intI.
             MsgError("  Ошибка при загрузке данных из строки № " & intI & vbNewLine & ex.Message.ToString)
+            Result = 10
         Finally
             ' This runs on every exit from the Try, including each validation Return above. The
             ' shared connection is therefore closed after every row, whether the row was loaded,
