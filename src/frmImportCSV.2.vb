@@ -207,6 +207,7 @@ Partial Public Class FrmImportCSV
             Catch ex As Exception
                 ' The text is also written to the protocol file by MsgError.
                 MsgError("  Ошибка при Загрузке данных Клиента  " + vbNewLine + ex.ToString)
+                RC = 10
             Finally
                 ' Runs on every path, including rejects where the connection was never opened;
                 ' closing a closed SqlConnection does nothing.
