@@ -125,7 +125,7 @@ Partial Public Class FrmImportCSV
         ' The bar is cleared after the summary so the next import starts from zero.
         ProgressBarCountRec.Value = 0
         ProgressBarCountRec.Refresh()
-        Exit Function
+        Return BadRec
     End Function
 
     '
