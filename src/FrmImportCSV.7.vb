@@ -230,11 +230,11 @@ Partial Public Class FrmImportCSV
             If IsNothing(data(16)) Then
                 mySQLcmd.Parameters.Add(New SqlParameter("@PRIM", System.DBNull.Value))
             ElseIf data(16).Trim.Length > 0 Then
-                ' The cut applies only above 500 characters and keeps 499 of them. A 600-character
-                ' note is sent as its first 499 characters, while a note of exactly 500 characters
+                ' The cut applies only above 500 characters and keeps 500 of them. A 600-character
+                ' note is sent as its first 500 characters, and a note of exactly 500 characters
                 ' is sent whole.
                 If data(16).Trim.Length > 500 Then
-                    mySQLcmd.Parameters.Add(New SqlParameter("@PRIM", data(16).Trim().Substring(0, 499)))
+                    mySQLcmd.Parameters.Add(New SqlParameter("@PRIM", data(16).Trim().Substring(0, 500)))
                 Else
                     mySQLcmd.Parameters.Add(New SqlParameter("@PRIM", data(16).Trim))
                 End If
