@@ -287,13 +287,7 @@ Partial Public Class FrmOTCHET_PS_EXCEL
                 appExcel.Visible = True
             Catch exp As Exception
                 Common.MsgError("Ошибка при выполнении хранимой процедуры PS_RPT_PS_OPEN." & vbCrLf & exp.ToString, Me.Text)
-                If appExcel IsNot Nothing Then
-                    Try
-                        appExcel.DisplayAlerts = False
-                        appExcel.Quit()
-                    Catch
-                    End Try
-                End If
+                If appExcel IsNot Nothing Then VK.QuitExcel(appExcel)
             Finally
                 Threading.Thread.CurrentThread.CurrentCulture = cu
                 ' This also runs after each Exit Sub inside the Try, so the early exits for no

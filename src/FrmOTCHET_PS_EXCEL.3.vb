@@ -264,13 +264,7 @@ Partial Public Class FrmOTCHET_PS_EXCEL
 
         Catch ex As Exception
             MsgError("Ошибка при выполнении хранимой процедуры PS_RPT_PS_WORK." & vbNewLine & ex.ToString, Me.Text)
-            If oExcel IsNot Nothing Then
-                Try
-                    oExcel.DisplayAlerts = False
-                    oExcel.Quit()
-                Catch
-                End Try
-            End If
+            If oExcel IsNot Nothing Then VK.QuitExcel(oExcel)
             Exit Sub
         Finally
             Thread.CurrentThread.CurrentCulture = prevCulture

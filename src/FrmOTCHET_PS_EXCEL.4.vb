@@ -301,15 +301,7 @@ Partial Public Class FrmOTCHET_PS_EXCEL
             Excel.Visible = True
 
         Catch ex As System.Exception
-            If Excel IsNot Nothing Then
-                Try
-                    Excel.DisplayAlerts = False
-                    Excel.Quit()
-                    Runtime.InteropServices.Marshal.ReleaseComObject(Excel)
-                Catch
-                End Try
-                Excel = Nothing
-            End If
+            If Excel IsNot Nothing Then VK.QuitExcel(Excel)
             Common.MsgError("Ошибка при выполнении хранимой процедуры PS_RPT_PS_TO_CLOSE." & vbCrLf & ex.ToString, Me.Text)
         Finally
             If prevCulture IsNot Nothing Then

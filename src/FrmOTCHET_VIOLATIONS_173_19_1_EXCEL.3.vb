@@ -171,7 +171,7 @@ Partial Public Class FrmOTCHET_VIOLATIONS_173_19_1_EXCEL
                     BCCAS.Message.Information("Количество строк, возвращенных запросом, превышает 65 536." & vbCrLf & _
                                         "MS Excel имеет ограничение - не более 65 536 строк." & vbCrLf & _
                                         "Укажите дополнительные условия для уменьшения количества строк, возвращаемых запросом.", Text)
-                    QuitExcel(oExcel)
+                    VK.QuitExcel(oExcel)
                     Exit Function
                 End If
             End If
@@ -656,7 +656,7 @@ Partial Public Class FrmOTCHET_VIOLATIONS_173_19_1_EXCEL
 
         Catch Ex As Exception
             MsgError("Ошибка при выполнении хранимой процедуры VIOLATIONS_173_19_1_EXCEL." & vbCrLf & Ex.ToString, Text)
-            If oExcel IsNot Nothing Then QuitExcel(oExcel)
+            If oExcel IsNot Nothing Then VK.QuitExcel(oExcel)
         Finally
             Thread.CurrentThread.CurrentCulture = CP1
             ' The adapter runs on this shared connection. Finally closes it on every path,

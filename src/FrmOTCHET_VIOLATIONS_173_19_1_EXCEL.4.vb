@@ -158,7 +158,7 @@ Partial Public Class FrmOTCHET_VIOLATIONS_173_19_1_EXCEL
                         dtData.Clear()
                         BCCAS.Message.Information("Количество строк, возвращенных запросом, превышает 65 536." & vbCrLf & "MS Excel имеет ограничение - не более 65 536 строк." & vbCrLf & "Укажите дополнительные условия для уменьшения количества строк, возвращаемых запросом.", Me.Text)
 
-                        QuitExcel(xlsapp)
+                        VK.QuitExcel(xlsapp)
                         xlsapp = Nothing
                         Exit Function
                     End If
@@ -623,10 +623,7 @@ Partial Public Class FrmOTCHET_VIOLATIONS_173_19_1_EXCEL
 
         Catch ex As Exception
             Common.MsgError("Ошибка при выполнении хранимой процедуры VIOLATIONS_173_19_1_EXCEL." & vbCrLf & ex.ToString, Me.Text)
-            If xlsapp IsNot Nothing Then
-                QuitExcel(xlsapp)
-                xlsapp = Nothing
-            End If
+            If xlsapp IsNot Nothing Then VK.QuitExcel(xlsapp)
         Finally
             ' Runs on every exit from the Try, including both Exit Function paths.
             System.Threading.Thread.CurrentThread.CurrentCulture = CurentCulture
@@ -635,15 +632,6 @@ Partial Public Class FrmOTCHET_VIOLATIONS_173_19_1_EXCEL
 
 
     End Function
-
-    Private Sub QuitExcel(ByVal xlsapp As Object)
-        Try
-            xlsapp.DisplayAlerts = False
-            xlsapp.Quit()
-            Marshal.ReleaseComObject(xlsapp)
-        Catch
-        End Try
-    End Sub
 
 #End Region
 

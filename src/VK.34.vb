@@ -262,6 +262,17 @@ Partial Module VK
         Next
     End Sub
 
+    ' Quits an Excel instance that a report leaves when it stops early or fails, without asking to
+    ' save; an instance already gone is left as it is.
+    Sub QuitExcel(ByVal xlsapp As Object)
+        Try
+            xlsapp.DisplayAlerts = False
+            xlsapp.Quit()
+            System.Runtime.InteropServices.Marshal.ReleaseComObject(xlsapp)
+        Catch
+        End Try
+    End Sub
+
     Function AddFolderToArjArchive(ByVal arjArchivePath As String, ByVal folderPath As String, _
                                    Optional ByVal arjSize As Long = 0, Optional ByVal fileMask As String = "", _
                                    Optional ByRef volumeCount As Integer = 0, Optional ByRef volume As List(Of String) = Nothing, _

@@ -249,15 +249,15 @@ Public Class Jobs16_LoadPrintTests
     End Sub
 
     ''' <summary>An SPD of the АСВКБ Word template (version 4.0): its document variables and the table of PD under bookmark
-    ''' bmTabSPR_CONFIRM (four header rows, then one row per PD in the template's 17 columns).</summary>
-    Private Shared Sub WriteSpdWordFile(file As String, variables As String(,), pd As String(), Optional blankRows As Integer = 0)
+    ''' bmTabSPR_CONFIRM (four header rows, a row left blank, then one row per PD in the template's 17 columns).</summary>
+    Private Shared Sub WriteSpdWordFile(file As String, variables As String(,), pd As String())
         Using doc = DocumentFormat.OpenXml.Packaging.WordprocessingDocument.Create(file, DocumentFormat.OpenXml.WordprocessingDocumentType.Document)
             Dim main = doc.AddMainDocumentPart()
             Dim table As New W.Table()
-            For r = 1 To 5 + blankRows
+            For r = 1 To 6
                 Dim row As New W.TableRow()
                 For c = 1 To 17
-                    Dim text = If(r < 5, "Графа " & c, If(r < 5 + blankRows, "", pd(c - 1)))
+                    Dim text = If(r < 5, "Графа " & c, If(r = 5, "", pd(c - 1)))
                     row.AppendChild(New W.TableCell(New W.Paragraph(New W.Run(New W.Text(text)))))
                 Next
                 table.AppendChild(row)
@@ -275,7 +275,7 @@ Public Class Jobs16_LoadPrintTests
     End Sub
 
     ' 16.18 Loading from АСВКБ Word files (shown for bank 3328/0000 only): the SPD file of the folder is read, ticked and
-    ' loaded; its PD arrives under the client and UK the file names.
+    ' loaded; its PD arrives under the client and UK the file names (the row left blank above it is no PD).
     <Fact>
     Public Sub WordLoad_LoadsTheSpdOfTheFolder()
         Dim client = NewClient("СПД из Word", "7701000018")
@@ -311,34 +311,6 @@ Public Class Jobs16_LoadPrintTests
             Assert.Equal("10702010/150326/0000118", CStr(pd("N_GTD")))
             Assert.Equal(uk, CInt(pd("PS_ID")))
             Assert.Equal(1000D, CDec(pd("SUMK")))
-
-            ' A certificate whose first table row is left blank: the filled row below it is loaded as its only PD.
-            Dim other = NewClient("СПД из Word", "7701000026")
-            Dim otherPS = "26030026/1000/0000/1/1"
-            Dim otherUK = Insert(db.ConnectionString(), "UK_INSERT", "@PS_ID", "@RESIDENT_ID", other.Item1, "@N_PS", otherPS, "@D_PS", New Date(2026, 3, 2), "@PRIZ_138", "2", "@IS_CONTRACT", 1)
-            IO.File.Delete(IO.Path.Combine(files, "spd.docx"))
-            WriteSpdWordFile(IO.Path.Combine(files, "spd2.docx"),
-                             {{"SYSTEM__PS", "SPR_CONFIRM"}, {"SYSTEM__VERSION", "4.0"}, {"RESIDENTS__INN", "7701000026"}, {"PS__N_PS", otherPS}},
-                             {"1", "10702010/160326/0000126", "16.03.2026", "01_3", "840", "500,00", "", "", "840", "500,00", "", "", "1", "", "", "", ""}, blankRows:=1)
-            Using answers = New ModalAnswers()
-                answers.Answer(Of FrmLoadWord)(
-                    Sub(f)
-                        f.tbPathProtocol.Text = folder
-                        f.tbPathToWordFiles.Text = files
-                        f.btnRefrech.PerformClick()
-                        f.ChkSPR_CONFIRM.Checked = True
-                        f.btnShowSPR_CONFIRM.PerformClick()
-                        Dim listed = DirectCast(f.GridDoc.DataSource, DataTable)
-                        listed.Rows(0)("SELECT_FLAG") = True
-                        f.btnLoad.PerformClick()
-                    End Sub)
-                Run(main, "mnuWordLoad_Click")
-                Assert.Contains(answers.Texts, Function(t) t.Contains("Загрузка информации из Word-файла формата АСВКБ завершена"))
-            End Using
-            Dim otherPD = Assert.Single(Rows(db.ConnectionString(), "SPR_CONFIRM_SELECT", "@RESIDENT_ID", other.Item1).Rows)
-            Assert.Equal("10702010/160326/0000126", CStr(otherPD("N_GTD")))
-            Assert.Equal(otherUK, CInt(otherPD("PS_ID")))
-            Assert.Equal(500D, CDec(otherPD("SUMK")))
         Finally
             CloseMainWindow()
             IO.Directory.Delete(folder, True)
