@@ -26,7 +26,7 @@ Partial Public Class FrmReportViewer
         ' procedure must go above this line or it will not be sent.
         com.Parameters.AddWithValue("@VID_KONTR", DBNull.Value) : gInfo = BCCAS.Security.Sql.ExecuteQuery(com)
         ' A True Status is treated as a failed query.
-        If gInfo.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", gInfo.Error)
+        If gInfo.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", gInfo.Error) : RDoc.Dispose() : Exit Sub
         ' Crystal Reports matches this DataTable to the report's table by name, so it must equal
         ' the table name the report was designed with.
         gInfo.DT.TableName = "DOGOVOR_SELECT_BY_ID"
@@ -43,7 +43,7 @@ Partial Public Class FrmReportViewer
         ' Each result keeps its own ExecuteQueryInfo because every table is still needed in the
         ' sub-report loop after the last query.
         com.Parameters.AddWithValue("@TYPE", DBNull.Value) : Dim gInfoOplata As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(com)
-        If gInfoOplata.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", gInfoOplata.Error)
+        If gInfoOplata.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", gInfoOplata.Error) : RDoc.Dispose() : Exit Sub
         gInfoOplata.DT.TableName = "DOGOVOR_SELECT_LIST_OPLATA"
 
         '10. DOGOVOR_SELECT_LIST_PS
@@ -52,7 +52,7 @@ Partial Public Class FrmReportViewer
         com.Parameters.AddWithValue("@RESIDENT_ID", pRESIDENT_ID)
         com.Parameters.AddWithValue("@DOG_ID", pDOG_ID)
         com.Parameters.AddWithValue("@DOG_NPP", DBNull.Value) : Dim gInfoPS As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(com)
-        If gInfoPS.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", gInfoPS.Error)
+        If gInfoPS.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", gInfoPS.Error) : RDoc.Dispose() : Exit Sub
         gInfoPS.DT.TableName = "DOGOVOR_SELECT_LIST_PS"
 
         '11. SPR_CONFIRM_SELECT_PD
@@ -67,7 +67,7 @@ Partial Public Class FrmReportViewer
         com.Parameters.AddWithValue("@FLAG_NO_SPR", DBNull.Value)
         com.Parameters.AddWithValue("@VID_KONTR", DBNull.Value)
         com.Parameters.AddWithValue("@FLAG_RASPRED", DBNull.Value) : Dim gInfoSprConf As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(com)
-        If gInfoSprConf.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", gInfoSprConf.Error)
+        If gInfoSprConf.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", gInfoSprConf.Error) : RDoc.Dispose() : Exit Sub
         gInfoSprConf.DT.TableName = "SPR_CONFIRM_SELECT_PD"
 
         '1. DOGOVOR_LIST_SALDO
@@ -84,7 +84,7 @@ Partial Public Class FrmReportViewer
         com.Parameters.AddWithValue("@SALDO_VALUE", DBNull.Value)
         com.Parameters.AddWithValue("@NO_PS", DBNull.Value)
         com.Parameters.AddWithValue("@NSET", BCCAS.Current.User.NSet) : Dim gInfoSaldo As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(com)
-        If gInfoSaldo.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", gInfoSaldo.Error)
+        If gInfoSaldo.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", gInfoSaldo.Error) : RDoc.Dispose() : Exit Sub
         gInfoSaldo.DT.TableName = "DOGOVOR_LIST_SALDO"
 
         '1. Подчиненные формы
@@ -104,7 +104,11 @@ Partial Public Class FrmReportViewer
             Case 1
                 ' One copy, collated, pages 1 through 9999. A report longer than 9999 pages stops
                 ' printing at page 9999.
-                RDoc.PrintToPrinter(1, True, 1, 9999)
+                Try
+                    RDoc.PrintToPrinter(1, True, 1, 9999)
+                Finally
+                    RDoc.Dispose()
+                End Try
         End Select
     End Sub
 
@@ -125,7 +129,7 @@ Partial Public Class FrmReportViewer
         com.Parameters.AddWithValue("@RESIDENT_ID", RESIDENT_ID)
         com.Parameters.AddWithValue("@DOG_ID", DOG_ID)
         com.Parameters.AddWithValue("@VID_KONTR", DBNull.Value) : gInfo = BCCAS.Security.Sql.ExecuteQuery(com)
-        If gInfo.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", gInfo.Error)
+        If gInfo.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", gInfo.Error) : RDoc.Dispose() : Exit Sub
         gInfo.DT.TableName = "DOGOVOR_SELECT_BY_ID"
         RDoc.SetDataSource(gInfo.DT)
 
@@ -134,7 +138,7 @@ Partial Public Class FrmReportViewer
         com.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
         com.Parameters.AddWithValue("@RESIDENT_ID", RESIDENT_ID)
         com.Parameters.AddWithValue("@DOG_ID", DOG_ID) : Dim gInfoOplata As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(com)
-        If gInfoOplata.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", gInfoOplata.Error)
+        If gInfoOplata.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", gInfoOplata.Error) : RDoc.Dispose() : Exit Sub
         ' The table name follows the _ALL procedure, so the payments sub-report in
         ' DOGOVOR_NOUK_REPORT must be designed against DOGOVOR_SELECT_LIST_OPLATA_ALL, not the
         ' name the other reports use.
@@ -152,7 +156,7 @@ Partial Public Class FrmReportViewer
         com.Parameters.AddWithValue("@FLAG_NO_SPR", DBNull.Value)
         com.Parameters.AddWithValue("@VID_KONTR", DBNull.Value)
         com.Parameters.AddWithValue("@FLAG_RASPRED", DBNull.Value) : Dim gInfoSprConf As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(com)
-        If gInfoSprConf.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", gInfoSprConf.Error)
+        If gInfoSprConf.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", gInfoSprConf.Error) : RDoc.Dispose() : Exit Sub
         gInfoSprConf.DT.TableName = "SPR_CONFIRM_SELECT_PD"
 
         '12. DOGOVOR_LIST_SALDO
@@ -168,7 +172,7 @@ Partial Public Class FrmReportViewer
         com.Parameters.AddWithValue("@SALDO_VALUE", DBNull.Value)
         com.Parameters.AddWithValue("@NO_PS", DBNull.Value)
         com.Parameters.AddWithValue("@NSET", BCCAS.Current.User.NSet) : Dim gInfoSaldo As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(com)
-        If gInfoSaldo.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", gInfoSaldo.Error)
+        If gInfoSaldo.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", gInfoSaldo.Error) : RDoc.Dispose() : Exit Sub
         gInfoSaldo.DT.TableName = "DOGOVOR_LIST_SALDO"
 
         '12. DOGOVOR_SELECT_TO_UK
@@ -183,7 +187,7 @@ Partial Public Class FrmReportViewer
         com.Parameters.AddWithValue("@D_KONTR_PO", DBNull.Value)
         com.Parameters.AddWithValue("@GROUP_ID", DBNull.Value)
         com.Parameters.AddWithValue("@DOG_ID", DOG_ID) : Dim gInfoDogovor_To_uk As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(com)
-        If gInfoDogovor_To_uk.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", gInfoDogovor_To_uk.Error)
+        If gInfoDogovor_To_uk.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", gInfoDogovor_To_uk.Error) : RDoc.Dispose() : Exit Sub
         gInfoDogovor_To_uk.DT.TableName = "DOGOVOR_SELECT_TO_UK"
 
         '1. Подчиненные формы
@@ -214,7 +218,7 @@ Partial Public Class FrmReportViewer
         com.Parameters.AddWithValue("@RESIDENT_ID", pRESIDENT_ID)
         com.Parameters.AddWithValue("@DOG_ID", pDOG_ID)
         com.Parameters.AddWithValue("@VID_KONTR", DBNull.Value) : gInfo = BCCAS.Security.Sql.ExecuteQuery(com)
-        If gInfo.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", gInfo.Error)
+        If gInfo.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", gInfo.Error) : RDoc.Dispose() : Exit Sub
         gInfo.DT.TableName = "DOGOVOR_SELECT_BY_ID"
         RDoc.SetDataSource(gInfo.DT)
 
@@ -225,7 +229,7 @@ Partial Public Class FrmReportViewer
         com.Parameters.AddWithValue("@DOG_ID", pDOG_ID)
         com.Parameters.AddWithValue("@DOG_NPP", DBNull.Value)
         com.Parameters.AddWithValue("@TYPE", DBNull.Value) : Dim gInfoOplata As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(com)
-        If gInfoOplata.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", gInfoOplata.Error)
+        If gInfoOplata.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", gInfoOplata.Error) : RDoc.Dispose() : Exit Sub
         gInfoOplata.DT.TableName = "DOGOVOR_SELECT_LIST_OPLATA"
 
         '10. DOGOVOR_SELECT_LIST_PS
@@ -234,7 +238,7 @@ Partial Public Class FrmReportViewer
         com.Parameters.AddWithValue("@RESIDENT_ID", pRESIDENT_ID)
         com.Parameters.AddWithValue("@DOG_ID", pDOG_ID)
         com.Parameters.AddWithValue("@DOG_NPP", DBNull.Value) : Dim gInfoPS As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(com)
-        If gInfoPS.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", gInfoPS.Error)
+        If gInfoPS.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", gInfoPS.Error) : RDoc.Dispose() : Exit Sub
         gInfoPS.DT.TableName = "DOGOVOR_SELECT_LIST_PS"
 
         '11. SPR_CONFIRM_SELECT_PD
@@ -249,7 +253,7 @@ Partial Public Class FrmReportViewer
         com.Parameters.AddWithValue("@FLAG_NO_SPR", DBNull.Value)
         com.Parameters.AddWithValue("@VID_KONTR", DBNull.Value)
         com.Parameters.AddWithValue("@FLAG_RASPRED", DBNull.Value) : Dim gInfoSprConf As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(com)
-        If gInfoSprConf.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", gInfoSprConf.Error)
+        If gInfoSprConf.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", gInfoSprConf.Error) : RDoc.Dispose() : Exit Sub
         gInfoSprConf.DT.TableName = "SPR_CONFIRM_SELECT_PD"
 
         '12. DOGOVOR_LIST_ZADOL
@@ -267,7 +271,7 @@ Partial Public Class FrmReportViewer
         com.Parameters.AddWithValue("@ZADOL_VALUE", DBNull.Value)
         com.Parameters.AddWithValue("@NO_PS", DBNull.Value)
         com.Parameters.AddWithValue("@NSET", BCCAS.Current.User.NSet) : Dim gInfoZadol As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(com)
-        If gInfoZadol.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", gInfoZadol.Error)
+        If gInfoZadol.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", gInfoZadol.Error) : RDoc.Dispose() : Exit Sub
         gInfoZadol.DT.TableName = "DOGOVOR_LIST_ZADOL"
 
         '1. Подчиненные формы
@@ -284,7 +288,11 @@ Partial Public Class FrmReportViewer
             Case 0
                 Viewer.ReportSource = RDoc
             Case 1
-                RDoc.PrintToPrinter(1, True, 1, 9999)
+                Try
+                    RDoc.PrintToPrinter(1, True, 1, 9999)
+                Finally
+                    RDoc.Dispose()
+                End Try
         End Select
     End Sub
 
@@ -303,7 +311,7 @@ Partial Public Class FrmReportViewer
         com.Parameters.AddWithValue("@RESIDENT_ID", RESIDENT_ID)
         com.Parameters.AddWithValue("@DOG_ID", DOG_ID)
         com.Parameters.AddWithValue("@VID_KONTR", DBNull.Value) : gInfo = BCCAS.Security.Sql.ExecuteQuery(com)
-        If gInfo.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", gInfo.Error)
+        If gInfo.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", gInfo.Error) : RDoc.Dispose() : Exit Sub
         gInfo.DT.TableName = "DOGOVOR_SELECT_BY_ID"
         RDoc.SetDataSource(gInfo.DT)
 
@@ -314,7 +322,7 @@ Partial Public Class FrmReportViewer
         com.Parameters.AddWithValue("@DOG_ID", DOG_ID)
         com.Parameters.AddWithValue("@DOG_NPP", DBNull.Value)
         com.Parameters.AddWithValue("@TYPE", DBNull.Value) : Dim gInfoOplata As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(com)
-        If gInfoOplata.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", gInfoOplata.Error)
+        If gInfoOplata.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", gInfoOplata.Error) : RDoc.Dispose() : Exit Sub
         gInfoOplata.DT.TableName = "DOGOVOR_SELECT_LIST_OPLATA"
 
         '11. SPR_CONFIRM_SELECT_PD
@@ -329,7 +337,7 @@ Partial Public Class FrmReportViewer
         com.Parameters.AddWithValue("@FLAG_NO_SPR", DBNull.Value)
         com.Parameters.AddWithValue("@VID_KONTR", DBNull.Value)
         com.Parameters.AddWithValue("@FLAG_RASPRED", DBNull.Value) : Dim gInfoSprConf As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(com)
-        If gInfoSprConf.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", gInfoSprConf.Error)
+        If gInfoSprConf.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", gInfoSprConf.Error) : RDoc.Dispose() : Exit Sub
         gInfoSprConf.DT.TableName = "SPR_CONFIRM_SELECT_PD"
 
         '12. DOGOVOR_LIST_ZADOL
@@ -345,7 +353,7 @@ Partial Public Class FrmReportViewer
         com.Parameters.AddWithValue("@ZADOL_VALUE", DBNull.Value)
         com.Parameters.AddWithValue("@NO_PS", DBNull.Value)
         com.Parameters.AddWithValue("@NSET", BCCAS.Current.User.NSet) : Dim gInfoZadol As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(com)
-        If gInfoZadol.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", gInfoZadol.Error)
+        If gInfoZadol.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", gInfoZadol.Error) : RDoc.Dispose() : Exit Sub
         gInfoZadol.DT.TableName = "DOGOVOR_LIST_ZADOL"
 
         '1. Подчиненные формы
