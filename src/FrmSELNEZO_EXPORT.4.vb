@@ -16,6 +16,7 @@ Partial Public Class FrmSELNEZO_EXPORT
         Dim strXmlFile As String = ""
         Dim strXmlFileSchema As String = ""
         Dim blnIsData As Boolean = False
+        Dim blnProtokolOpen As Boolean = False
 
         Try
             strSQL = "EXECUTE RESIDENTS_CHECK_BEFORE_EXPORT_TO_SELNEZO " & _
@@ -263,7 +264,7 @@ Partial Public Class FrmSELNEZO_EXPORT
                          ",  @RESIDENT_ID      = @RESIDENT_ID" & _
                          ",  @PS_ID            = @PS_ID" & _
                          ",  @FLAG_ONLY_CHANGE = " & IIf(chkOnlyChangeInf.Checked, "1", "0") & ", " & _
-                         " @FLAG_STAT_PS     = " & IIf(chkStatPS.Checked, "1", "1")
+                         " @FLAG_STAT_PS     = " & IIf(chkStatPS.Checked, "1", "0")
             End If
 
             Dim cmd As New SqlClient.SqlDataAdapter(strSQL, BCCAS.Common.gConString)
@@ -541,6 +542,7 @@ Partial Public Class FrmSELNEZO_EXPORT
             ' and others are exported without a protocol entry. Deleted items appear only as
             ' counts.
             StartWriteProtokol()
+            blnProtokolOpen = True
 
             If ds.Tables.IndexOf("PS") >= 0 AndAlso _
                ds.Tables("PS").Rows.Count > 0 Then
@@ -770,6 +772,7 @@ Partial Public Class FrmSELNEZO_EXPORT
             ds.WriteXmlSchema(strXmlFileSchema)
 
             CloseProtokol()
+            blnProtokolOpen = False
 
             MsgBox("Файлы для передачи сформированы:" & _
                               vbNewLine & "- " & strXmlFile & _
@@ -850,6 +853,7 @@ Partial Public Class FrmSELNEZO_EXPORT
         Catch ex As Exception
             ' Any failure from the export query onward ends here, including a missing result set
             ' while tables are being named or an error while writing a file.
+            If blnProtokolOpen Then CloseProtokol()
             Common.MsgError("Ошибка при передаче информации." & Chr(13) & Chr(10) & ex.ToString, "Сообщение об ошибке")
             Exit Sub
         Finally

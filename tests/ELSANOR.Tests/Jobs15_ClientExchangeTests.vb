@@ -49,6 +49,37 @@ Public Class Jobs15_ClientExchangeTests
         End Try
     End Sub
 
+    ' 15.1 with a folder for the file that does not exist: the error is shown and the protocol, already begun, is
+    ' closed with what it holds, its end line last.
+    <Fact>
+    Public Sub SendToClient_ToAMissingFolder_ClosesTheProtocol()
+        Dim inn = "77" & New Random().Next(10000000, 99999999)
+        Dim id = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@TYPE", "U", "@NAMER", "ООО «Нет каталога»", "@NAMER_FOR_LIST", "ООО «Нет каталога»", "@INN", inn)
+        Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", id, "@N_PS", "24010005/1481/0000/2/1")
+        Dim folder = Path.Combine(Path.GetTempPath(), "selnezo_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Dim main = MainWindow()
+        Try
+            ShowMain(main)
+            Using answers = New ModalAnswers With {.Yes = True}
+                answers.Answer(Of FrmSELNEZO_EXPORT)(
+                    Sub(f)
+                        f.cmbResidents.SelectedValue = id
+                        f.tbPath.Text = Path.Combine(folder, "missing") & "/"
+                        f.tbPathProtocol.Text = folder & "/"
+                        f.btnSend.PerformClick()
+                    End Sub)
+                Run(main, "mnuExportToClient_Click")
+                Assert.True(answers.Texts.Any(Function(t) t.Contains("Ошибка при передаче информации")), String.Join(" | ", answers.Texts))
+            End Using
+            Dim protocol = File.ReadAllText(Directory.GetFiles(folder, "*.TXT").Single(), System.Text.Encoding.Default)
+            Assert.Contains("Конец передачи", protocol)
+        Finally
+            CloseMainWindow()
+            Directory.Delete(folder, True)
+        End Try
+    End Sub
+
     ' 15.1 «Несколько файлов»: the chosen client's records are handed out in parts, each file its next part; with
     ' fewer records than a part holds, one file with all of them.
     <Fact>
