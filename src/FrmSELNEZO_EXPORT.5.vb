@@ -716,6 +716,9 @@ Partial Public Class FrmSELNEZO_EXPORT
             Catch ex As Exception
                 Common.MsgError("Ошибка при передаче информации (формирование нескольких файлов)." & vbNewLine & ex.ToString, "Сообщение об ошибке")
                 dsEXPORT_TO_SELNEZO_BY_PART.Dispose()
+                If iCount > 0 Then
+                    CloseProtokol()
+                End If
                 Exit Sub
             End Try
 
