@@ -214,12 +214,13 @@ Partial Public Class FrmSELNEZO_EXPORT
     ''' </summary>
     Private Function DateNowForNameFile() As String
         Dim strDateForNameFile As String
-        Dim strYear As String = DateTime.Now.Year.ToString.PadLeft(4, "0"c)
-        Dim strMonth As String = DateTime.Now.Month.ToString.PadLeft(2, "0"c)
-        Dim strDay As String = DateTime.Now.Day.ToString.PadLeft(2, "0"c)
-        Dim strHour As String = DateTime.Now.Hour.ToString.PadLeft(2, "0"c)
-        Dim strMinute As String = DateTime.Now.Minute.ToString.PadLeft(2, "0"c)
-        Dim strSecond As String = DateTime.Now.Second.ToString.PadLeft(2, "0"c)
+        Dim dtNow As DateTime = DateTime.Now
+        Dim strYear As String = dtNow.Year.ToString.PadLeft(4, "0"c)
+        Dim strMonth As String = dtNow.Month.ToString.PadLeft(2, "0"c)
+        Dim strDay As String = dtNow.Day.ToString.PadLeft(2, "0"c)
+        Dim strHour As String = dtNow.Hour.ToString.PadLeft(2, "0"c)
+        Dim strMinute As String = dtNow.Minute.ToString.PadLeft(2, "0"c)
+        Dim strSecond As String = dtNow.Second.ToString.PadLeft(2, "0"c)
         strDateForNameFile = strYear & strMonth & strDay & strHour & strMinute & strSecond
         Return strDateForNameFile
     End Function
