@@ -259,16 +259,24 @@ Partial Public Class FrmSELNEZO_IMPORT
         Dim rpt_PS_Credit_SELNEZO As CrystalDecisions.CrystalReports.Engine.ReportDocument
         Dim strPriz_138 As String
         Dim strPriz_Kredit_3432 As String = "0"
+        Dim intRow As Integer = GridDoc.CurrentRowIndex
+        Dim j As Integer
 
         Try
-            strPriz_138 = DSXml.Tables("U_PS").Rows(GridDoc.CurrentRowIndex).Item("PRIZ_138").ToString()
+            For j = 0 To DSXml.Tables("U_PS").Rows.Count - 1
+                If DSXml.Tables("U_PS").Rows(j).Item("PS_ID").ToString().Trim() = PS_ID.Trim() Then
+                    intRow = j
+                    Exit For
+                End If
+            Next
+            strPriz_138 = DSXml.Tables("U_PS").Rows(intRow).Item("PRIZ_138").ToString()
             If strPriz_138.Trim().Length = 0 Then strPriz_138 = "0"
         Catch ex As Exception
             strPriz_138 = "0"
         End Try
 
         Try
-            strPriz_Kredit_3432 = DSXml.Tables("U_PS").Rows(GridDoc.CurrentRowIndex).Item("P_PRIZ_CREDITOR").ToString()
+            strPriz_Kredit_3432 = DSXml.Tables("U_PS").Rows(intRow).Item("P_PRIZ_CREDITOR").ToString()
             strPriz_Kredit_3432 = "1"
         Catch ex As Exception
             strPriz_Kredit_3432 = "0"
