@@ -475,10 +475,11 @@ Partial Public Class FrmSPR_CONFIRMD
             End If
 
             If FLAG_117_3_14 = True Or FLAG_117_3_15 = True Or FLAG_258_2_4 = True Or FLAG_258_2_17 = True Then
-                Dim FormListViolations As New FrmListViolations
-                FormListViolations.NameFormFrom = "SPR_CONFIRM"
-                ' The dialog result is returned as an integer. When no flag is set, 0 is returned.
-                GridRowChange = FormListViolations.ShowDialog()
+                Using FormListViolations As New FrmListViolations
+                    FormListViolations.NameFormFrom = "SPR_CONFIRM"
+                    ' The dialog result is returned as an integer. When no flag is set, 0 is returned.
+                    GridRowChange = FormListViolations.ShowDialog()
+                End Using
             End If
         Catch ex As Exception
             MsgError("Ошибка при выполнении процедуры SPR_CONFIRM_CHECK_VIOLATIONS." + ControlChars.CrLf + ex.ToString, Me.Text)
