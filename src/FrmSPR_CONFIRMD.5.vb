@@ -340,6 +340,7 @@ Partial Public Class FrmSPR_CONFIRMD
     Private Sub btnTuner_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTuner.Click
         Dim frmTunerSPR_CONFIRMD As FrmTunerSPR_CONFIRMD = New FrmTunerSPR_CONFIRMD("")
         frmTunerSPR_CONFIRMD.ShowDialog()
+        frmTunerSPR_CONFIRMD.Dispose()
     End Sub
 
     ''' <summary>
