@@ -285,7 +285,7 @@ Partial Public Class FrmSPR_CONFIRMD
 
         D_DOC = ""
         KODD = ""
-        N_GTD = ""
+        N_GTD = "NULL"
         DIRECTION = ""
         VALP = ""
         SUMP = ""
