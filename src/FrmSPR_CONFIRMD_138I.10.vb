@@ -64,9 +64,9 @@ Partial Public Class FrmSPR_CONFIRMD_138I
                         '26.11.2020 Проверяем только ПС по CONTRACT_CODE = 1,2,3,4,9
                         If Mid(LN_PS.Text.Trim, 20, 1) = "1" Or Mid(LN_PS.Text.Trim, 20, 1) = "2" Or Mid(LN_PS.Text.Trim, 20, 1) = "3" Or Mid(LN_PS.Text.Trim, 20, 1) = "4" Or Mid(LN_PS.Text.Trim, 20, 1) = "9" Then
                             REC = CHECK_SUMK_PS(Mode, vD_OPER, vSUM_CONFIRM_PLUS, vSUM_CONFIRM_MINUS)
-                            ' Unlike the date checks, the prompt is shown on any False result,
-                            ' even when the returned sums are empty.
-                            If REC = False Then
+                            ' As in the date checks, a False result with no contract sum returned
+                            ' gives no prompt, so REC stays False.
+                            If REC = False And vD_OPER.Trim.Length > 0 Then
                                 If MsgBox("Общая сумма подтверждающих документов, " + vbNewLine _
                                         + "с учетом данного подтверждающего документа, " + vbNewLine _
                                         + "превышает сумму контракта по паспорту сделки." + vbNewLine + vbNewLine _
@@ -179,6 +179,7 @@ Partial Public Class FrmSPR_CONFIRMD_138I
                     REC_SUMK_PS = True
                 Case 10
                     REC_SUMK_PS = False
+                    SUMK_PS = ""
                     MsgError("Паспорт сделки или предыдущее условие контракта" + vbNewLine _
                              + "c указанным кодом валюты не найдены в базе данных.", Me.Text)
                 Case 100
@@ -343,7 +344,7 @@ Partial Public Class FrmSPR_CONFIRMD_138I
         Dim vD_DOC As String           'Дата подтверждающего документа
         Dim vKODD As String            'Код вида документа
         Dim vDIRECTION As String       'Направление платежа
-        Dim vN_GTD As String           'Номер таможенной декларации
+        Dim vN_GTD As String = "NULL"  'Номер таможенной декларации
         Dim vVALP As String            'Валюта документа
         Dim vSUMP As String            'Сумма документа
         Dim vVALK As String            'Валюта цены контракта
