@@ -635,6 +635,7 @@ Partial Public Class FrmSPR_CONFIRMD_138I
                 MsgError("Нет обработки для " + Frm.pFrom + " в процедуре SelectGTD.", "Информация для разработчиков")
             End If
         End If
+        Frm.Dispose()
         ' Runs on every dialog close, including when nothing was chosen.
         MakePrimVBK()
     End Sub
