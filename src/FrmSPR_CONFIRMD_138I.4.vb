@@ -58,6 +58,7 @@ Partial Public Class FrmSPR_CONFIRMD_138I
                     reader.SelectCommand.Parameters.AddWithValue("@P_SPR_TYPE", Me.DS_VIOLATIONS.Tables(0).Rows(ii).Item("SPR_TYPE").ToString())
 
                     reader.SelectCommand.CommandTimeout = Common.gCommandTimeout
+                    ds.Clear()
                     reader.Fill(ds)
                     rc = ds.Tables(0).Rows(0).Item("RC")
                     ' Code 0 moves on to the next row. Codes 10, 40 and 130 show a message and end
