@@ -24,6 +24,7 @@ Partial Public Class FrmSPR_CONFIRMD_138I
         If PD_ID_GTD_ID > 0 And sFrom = "SPR_CONFIRM" Then
             _pd_id = CInt(PD_ID_GTD_ID)
             _userOperation = Action.Edit
+            bFirst = False
         Else
             If (cmbKODD.Text.Trim = "01_3" Or cmbKODD.Text.Trim = "01_4") AndAlso tbPRIM_VBK_GR12.Text.Trim.Length = 0 Then
                 Dim dat As String = ""
