@@ -266,7 +266,7 @@ Partial Public Class FrmSPR_CONFIRMD_138I
                 ' sign (with a selected index above 0) starts with 2 or 3, or when the 20th
                 ' character of LN_PS is 5 or 6. Any exception inside the Try, from CDbl or from
                 ' Substring, ends in the same message.
-                If (CDbl(tbSUMP.Text) < 0) Or (CDbl(tbSUMP.Text) = 0 AndAlso (((cmbPRIZ_POST.SelectedIndex > 0) AndAlso (cmbPRIZ_POST.Text.Trim.Substring(0, 1) = "2" Or cmbPRIZ_POST.Text.Trim.Substring(0, 1) = "3")) Or (LN_PS.Text.Substring(19, 1) = "5" Or LN_PS.Text.Substring(19, 1) = "6"))) Then
+                If (CDbl(tbSUMP.Text) < 0) Or (CDbl(tbSUMP.Text) = 0 AndAlso (((cmbPRIZ_POST.SelectedIndex > 0) AndAlso (cmbPRIZ_POST.Text.Trim.Substring(0, 1) = "2" Or cmbPRIZ_POST.Text.Trim.Substring(0, 1) = "3")) Or (Mid(LN_PS.Text, 20, 1) = "5" Or Mid(LN_PS.Text, 20, 1) = "6"))) Then
                     Beep()
                     MsgBox("Некорректное значение суммы подтверждающего документа.", MsgBoxStyle.Exclamation, Me.Text)
                     TabSPR_CONFIRM.SelectedTab = TabOSNOV
@@ -308,7 +308,7 @@ Partial Public Class FrmSPR_CONFIRMD_138I
             Try
                 ' Same rule as for the document-currency sum, applied to the sum in contract
                 ' currency.
-                If (CDbl(tbSUMK.Text) < 0) Or (CDbl(tbSUMK.Text) = 0 AndAlso (((cmbPRIZ_POST.SelectedIndex > 0) AndAlso (cmbPRIZ_POST.Text.Trim.Substring(0, 1) = "2" Or cmbPRIZ_POST.Text.Trim.Substring(0, 1) = "3")) Or (LN_PS.Text.Substring(19, 1) = "5" Or LN_PS.Text.Substring(19, 1) = "6"))) Then
+                If (CDbl(tbSUMK.Text) < 0) Or (CDbl(tbSUMK.Text) = 0 AndAlso (((cmbPRIZ_POST.SelectedIndex > 0) AndAlso (cmbPRIZ_POST.Text.Trim.Substring(0, 1) = "2" Or cmbPRIZ_POST.Text.Trim.Substring(0, 1) = "3")) Or (Mid(LN_PS.Text, 20, 1) = "5" Or Mid(LN_PS.Text, 20, 1) = "6"))) Then
                     Beep()
                     MsgBox("Некорректное значение суммы подтверждающего документа в валюте цены контракта.", MsgBoxStyle.Exclamation, Me.Text)
                     TabSPR_CONFIRM.SelectedTab = TabOSNOV
@@ -552,13 +552,13 @@ Partial Public Class FrmSPR_CONFIRMD_138I
 
         ' Each partial sum may not exceed its own total. Only the first violation found is
         ' reported.
-        If (tbSUMK_OZHID.Text.Length > 0 AndAlso CDbl(tbSUMK_OZHID.Text.Trim) > CDbl(tbSUMK.Text.Trim)) Then
+        If (tbSUMK_OZHID.Text.Trim.Length > 0 AndAlso CDbl(tbSUMK_OZHID.Text.Trim) > CDbl(tbSUMK.Text.Trim)) Then
             Beep()
             MsgBox("Сумма в валюте цены контракта по признаку поставки 2 или 3 превышает общую сумму в валюте цены контракта.", MsgBoxStyle.Exclamation, Me.Text)
             TabSPR_CONFIRM.SelectedTab = TabOSNOV
             tbSUMK_OZHID.Focus()
             Exit Function
-        ElseIf (tbSUMP_OZHID.Text.Length > 0 AndAlso CDbl(tbSUMP_OZHID.Text.Trim) > CDbl(tbSUMP.Text.Trim)) Then
+        ElseIf (tbSUMP_OZHID.Text.Trim.Length > 0 AndAlso CDbl(tbSUMP_OZHID.Text.Trim) > CDbl(tbSUMP.Text.Trim)) Then
             Beep()
             MsgBox("Сумма в валюте документа по признаку поставки 2 или 3 превышает общую сумму в валюте документа.", MsgBoxStyle.Exclamation, Me.Text)
             TabSPR_CONFIRM.SelectedTab = TabOSNOV
