@@ -137,6 +137,7 @@ Partial Public Class FrmSPR_CONFIRMD_181I
         Dim frm As New FrmShow(Me.tbPRIM_VBK_GR12.Text, Me.Name, "")
         buf = Me.tbPRIM_VBK_GR12.Text
         frm.ShowDialog()
+        frm.Dispose()
         Me.tbPRIM_VBK_GR12.Text = buf
     End Sub
     Private Sub chkKOR_GTD_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles chkKOR_GTD.KeyDown
@@ -262,6 +263,7 @@ Partial Public Class FrmSPR_CONFIRMD_181I
                 f = New FrmGTD_Info(Me.SPR_CONFIRM_GTD_ID)
             End If
             f.ShowDialog()
+            f.Dispose()
         End If
     End Sub
     Private Sub tbD_VVOZ_TOV_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tbD_VVOZ_TOV.KeyDown
@@ -357,6 +359,7 @@ Partial Public Class FrmSPR_CONFIRMD_181I
         ' The bill information is read back from the dialog however it was closed, and the
         ' combined note is rebuilt from it.
         Me.tbVEKSEL.Text = f.VEKSЕL.Trim
+        f.Dispose()
         MakePrimVBK()
     End Sub
     Private Sub chkPR_PDT_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles chkPR_PDT.KeyDown
