@@ -55,6 +55,8 @@ Partial Public Class FrmSPR_CONFIRMD_181I
     End Sub
 
     Private Sub FrmSPR_CONFIRMD_138I_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' Taken before the first contract is preselected below, which sets _ps_id.
+        Dim bChooseUK As Boolean = (_userOperation = Action.Insert AndAlso _spr_id = 0 AndAlso _ps_id = 0)
 
         TabSPR_CONFIRM.SelectedTab = TabOSNOV
 
@@ -193,8 +195,10 @@ Partial Public Class FrmSPR_CONFIRMD_181I
 
         Enabled_gb168T()
 
-        ' The contract is fixed once chosen above, in every mode.
-        cmbUK.Enabled = False
+        ' The contract is fixed once chosen above, except for a new certificate opened without a contract.
+        If Not bChooseUK Then
+            cmbUK.Enabled = False
+        End If
 
         ' Without any contract there is nothing to attach the document to, so saving is blocked
         ' even when the access rights allow it.

@@ -246,4 +246,29 @@ Public Class Jobs09_ConfirmingDocumentsTests
         End Using
     End Sub
 
+    ' 9.3 A new certificate opened with no UK chosen (no current UK in the main window): the card proposes the first
+    ' of the client's UK and leaves the list open to choose another.
+    <Fact>
+    Public Sub AddCertificate_WithoutACurrentUK_LeavesTheUKToChoose()
+        Using jobs As New DocumentJobs(db)
+            jobs.RegisterUK()
+            Dim second = jobs.RegisterUK()
+            Dim open As Boolean = False
+            Dim chosen As Integer = 0
+            Using answers = New ModalAnswers().Answer(Of FrmSPR_CONFIRMD_181I)(
+                    Sub(d)
+                        open = d.cmbUK.Enabled
+                        d.cmbUK.SelectedValue = second
+                        chosen = CInt(d.GetType().GetField("_ps_id", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(d))
+                        d.Close()
+                    End Sub)
+                Using d As New FrmSPR_CONFIRMD_181I(Action.Insert, jobs.ResidentID)
+                    d.ShowDialog()
+                End Using
+            End Using
+            Assert.True(open)
+            Assert.Equal(second, chosen)
+        End Using
+    End Sub
+
 End Class
