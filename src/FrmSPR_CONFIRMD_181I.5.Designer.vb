@@ -416,12 +416,12 @@ Partial Class FrmSPR_CONFIRMD_181I
                 TabSPR_CONFIRM.SelectedTab = TabOSNOV : tbSUMK_OZHID.Focus() : Exit Function
             End Try
         End If
-        If tbSUMK_OZHID.Text.Length > 0 AndAlso CDbl(tbSUMK_OZHID.Text.Trim) > CDbl(tbSUMK.Text.Trim) Then
+        If tbSUMK_OZHID.Text.Trim.Length > 0 AndAlso CDbl(tbSUMK_OZHID.Text.Trim) > CDbl(tbSUMK.Text.Trim) Then
             Beep()
             MsgBox("Сумма в валюте цены контракта по признаку поставки 2 или 3 превышает общую сумму в валюте цены контракта.", vbExclamation, Me.Text)
             TabSPR_CONFIRM.SelectedTab = TabOSNOV : tbSUMK_OZHID.Focus() : Exit Function
         End If
-        If tbSUMP_OZHID.Text.Length > 0 AndAlso CDbl(tbSUMP_OZHID.Text.Trim) > CDbl(tbSUMP.Text.Trim) Then
+        If tbSUMP_OZHID.Text.Trim.Length > 0 AndAlso CDbl(tbSUMP_OZHID.Text.Trim) > CDbl(tbSUMP.Text.Trim) Then
             Beep()
             MsgBox("Сумма в валюте документа по признаку поставки 2 или 3 превышает общую сумму в валюте документа.", vbExclamation, Me.Text)
             TabSPR_CONFIRM.SelectedTab = TabOSNOV : tbSUMP_OZHID.Focus() : Exit Function
