@@ -383,7 +383,7 @@ Partial Public Class FrmSPR_CONFIRMD_181I
 
         PRIZ_POST = cmbKODD.Text.Trim
 
-        If cmbUK.Text.Trim.Length > 0 Then
+        If cmbUK.Text.Trim.Length > 19 Then
             PRIZ_POST = cmbUK.Text.Trim.Substring(19, 1)
         End If
 
@@ -602,6 +602,7 @@ Partial Public Class FrmSPR_CONFIRMD_181I
     Private Sub btnTuner_Click(sender As Object, e As EventArgs) Handles btnTuner.Click
         Dim nFrmSPR_CONFIRMDTunerSetup As New FrmTunerSPR_CONFIRMD("")
         nFrmSPR_CONFIRMDTunerSetup.ShowDialog()
+        nFrmSPR_CONFIRMDTunerSetup.Dispose()
     End Sub
 
     ''' <summary>
