@@ -359,7 +359,7 @@ Partial Public Class FrmSPR_CONFIRMD_181I
         Dim D_DOC As String = ""
         Dim KODD As String = ""
         Dim DIRECTION As String = ""
-        Dim N_GTD As String = ""
+        Dim N_GTD As String = "NULL"
         Dim VALP As String = ""
         Dim SUMP As String = ""
         Dim VALK As String = ""
