@@ -74,7 +74,7 @@ Public Class FrmSPR_CONFIRM_PRIM_VBK_PR
                     Me.tbPR_DU.Text = "1 - помещение товаров под таможенную процедуру свободной таможенной зоны или закрытие процедуры свободной таможенной зоны"
             End Select
 
-            CB = Me.tbPRIM_PR.Text.Trim.Substring(Me.tbPRIM_PR.Text.Trim.IndexOf("//") + 2, 2)
+            CB = Me.tbPRIM_PR.Text.Trim.Substring(Me.tbPRIM_PR.Text.Trim.IndexOf("//") + 2, Math.Min(2, Me.tbPRIM_PR.Text.Trim.Length - Me.tbPRIM_PR.Text.Trim.IndexOf("//") - 2))
 
             Select Case CB
                 Case "00"
