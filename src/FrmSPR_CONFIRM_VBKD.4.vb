@@ -396,7 +396,7 @@ Partial Public Class FrmSPR_CONFIRM_VBKD
             End If
 
             If tbSUMP_OZHID.Text.Length > 0 Then
-                If CDbl(tbSUMP_OZHID.Text.Trim) > CDbl(tbSUMP.Text.Trim) Then
+                If tbSUMP.Text.Trim.Length = 0 OrElse CDbl(tbSUMP_OZHID.Text.Trim) > CDbl(tbSUMP.Text.Trim) Then
                     Beep()
                     MsgBox("Сумма в валюте документа по признаку поставки 2 или 3 превышает общую сумму в валюте документа.", MsgBoxStyle.Exclamation, Text)
                     TabSPR_CONFIRM.SelectedTab = TabOSNOV
@@ -503,7 +503,7 @@ Partial Public Class FrmSPR_CONFIRM_VBKD
                 End If
                 ' For declarations (01_3/01_4), totals that differ or currencies that differ only
                 ' prompt, and answering No stops the save.
-                If CDbl(tbSUMK.Text.Trim) <> CDbl(tbSUMP.Text.Trim) Or cmbVALK.Text.Trim <> cmbVALP.Text.Trim Then
+                If (tbSUMP.Text.Trim.Length = 0 OrElse CDbl(tbSUMK.Text.Trim) <> CDbl(tbSUMP.Text.Trim)) Or cmbVALK.Text.Trim <> cmbVALP.Text.Trim Then
                     Select Case cmbKODD.Text.Trim
                         Case "01_3", "01_4"
                             If BCCAS.Message.Question("Значение граф 5, 6, 7, 8 декларации на товары не совпадает.",
@@ -559,7 +559,7 @@ Partial Public Class FrmSPR_CONFIRM_VBKD
                 ' the 134 flag.
                 If chkPR_134.Checked Or chkPR_911.Checked Then
                     Beep()
-                    MsgBox("Недопустимое сочетание ввода на основании письма из ФТС России и признака оформления на основании " & If(chkPR_911.Checked, "181-И пункта 8.1.1", "181-И пункта 11.3") & ".", MsgBoxStyle.Exclamation, Text)
+                    MsgBox("Недопустимое сочетание ввода на основании письма из ФТС России и признака оформления на основании " & If(chkPR_911.Checked, If(cmbPRIZ_138.SelectedIndex = 2, "181-И пункта 8.1.1", "138-И пункта 9.1.1"), If(cmbPRIZ_138.SelectedIndex = 2, "181-И пункта 11.3", "138-И пункта 13.4")) & ".", MsgBoxStyle.Exclamation, Text)
                     TabSPR_CONFIRM.SelectedTab = TabDopInfo
                     chkPR_FTS_LETTER.Focus()
                     Return aRes
