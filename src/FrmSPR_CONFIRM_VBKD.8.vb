@@ -183,6 +183,7 @@ Partial Public Class FrmSPR_CONFIRM_VBKD
 
         If eiQ.Status <> ExecuteCommandStatus.Success Then
             Message.Error("Ошибка чтения информации Третьих лиц.", eiQ.Error, "Третьи лица")
+            Exit Sub
         End If
 
         ' Row with ID -1 and empty name at index 0 stands for "no third party".
