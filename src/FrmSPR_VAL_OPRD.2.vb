@@ -231,6 +231,10 @@ Partial Public Class FrmSPR_VAL_OPRD
             Message.Error("Ошибка чтения информации о валютной операции.", info.Error, Me.Text)
             Return
         End If
+        If info.DT.Rows.Count = 0 Then
+            Message.Error("Информация о валютной операции не найдена в базе данных.", info.Error, Me.Text)
+            Return
+        End If
         Dim Row As DataRow = info.DT.Rows(0)
 
         ' The stored SPR_ID replaces the constructor value, so later checks use the certificate
@@ -451,6 +455,7 @@ Partial Public Class FrmSPR_VAL_OPRD
                 Dim form As New FrmListViolations()
                 form.NameFormFrom = "SPR_VAL_OPR"
                 i = form.ShowDialog()
+                form.Dispose()
 
             End If
 
