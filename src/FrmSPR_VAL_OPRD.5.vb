@@ -163,10 +163,12 @@ Partial Public Class FrmSPR_VAL_OPRD
         End If
 
         If cmbPS.SelectedIndex >= 0 And Len(cmbPS.Text.Trim) = 22 Then
+            Dim sKODOP As String = cmbKODOP.Text.Trim
             cmbKODOP.Items.Clear()
             DS_KODOP.Clear()
             iRowCount = VK.Read_VIDOP_DS_2(Me.cmbKODOP, DS_KODOP, cmbPS.Text.Trim.Substring(19, 1), "30.09.2012")
             If iRowCount = 0 Then cmbKODOP.SelectedIndex = -1
+            If sKODOP.Length > 0 Then cmbKODOP.SelectedIndex = cmbKODOP.FindStringExact(sKODOP)
             btnTuningKODOP.Enabled = True
         End If
 
@@ -225,7 +227,7 @@ Partial Public Class FrmSPR_VAL_OPRD
 
         ' The same currency on both sides forces a ratio of exactly 1 and copies the payment sum
         ' over whatever was typed in SUMK.
-        If Trim(cmbVALP.Text) = Trim(cmbVALK.Text) Then
+        If Len(Trim(cmbVALP.Text)) > 0 And Trim(cmbVALP.Text) = Trim(cmbVALK.Text) Then
             tbKKURS.Text = CDec("1").ToString("N8")
             tbSUMK.Text = tbSUMP.Text
         Else
@@ -442,6 +444,7 @@ Partial Public Class FrmSPR_VAL_OPRD
             iRowCount = VK.Read_VIDOP_DS_2(Me.cmbKODOP, DS_KODOP, cmbPS.Text.Trim.Substring(19, 1), "30.09.2012")
             If iRowCount = 0 Then cmbKODOP.SelectedIndex = -1
         End If
+        frmTunerVIDOP.Dispose()
 
     End Sub
     'EP ======================================================================================================
