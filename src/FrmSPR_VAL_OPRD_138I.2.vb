@@ -208,6 +208,11 @@ Partial Public Class FrmSPR_VAL_OPRD_138I
             tbD_PRED.Text = If(Not IsDBNull(dr.Item("D_PRED")), Format(dr.Item("D_PRED"), "dd.MM.yyyy"), "")
             tbD_PRED_BANK.Text = If(Not IsDBNull(dr.Item("D_PRED_BANK")), Format(dr.Item("D_PRED_BANK"), "dd.MM.yyyy"), "")
             tbD_ACCEPT.Text = If(Not IsDBNull(dr.Item("D_ACCEPT")), Format(dr.Item("D_ACCEPT"), "dd.MM.yyyy"), "")
+            cmbKODOP.Items.Clear()
+            DS_KODOP.Clear()
+            If VK.Read_VIDOP_DS(cmbKODOP, DS_KODOP, DefProvDate(1, IIf(tbD_PRED.Text.Trim.Length > 0, tbD_PRED.Text.Trim, tbD_SPR.Text.Trim))) = 0 Then
+                cmbKODOP.SelectedIndex = -1
+            End If
 
             If IsDBNull(dr.Item("SCHET_ID")) Then
                 ' The account combo is set through SelectedValue, the account id, while the other
@@ -340,6 +345,11 @@ Partial Public Class FrmSPR_VAL_OPRD_138I
             Exit Sub
         End If
 
+        If r.DT.Rows.Count = 0 Then
+            Message.Error("Информация о валютной операции не найдена в базе данных.", r.Error, Me.Text)
+            Exit Sub
+        End If
+
         Dim dr As DataRow = r.DT.Rows(0)
 
         ' In Edit mode the certificate id always comes from the operation record, replacing any
@@ -361,6 +371,11 @@ Partial Public Class FrmSPR_VAL_OPRD_138I
         ' FindString is a prefix match, unlike the FindStringExact used for the other codes. The
         ' first item whose text starts with the stored value is selected.
         cmbDIRECTION.SelectedIndex = If(Not IsDBNull(dr.Item("DIRECTION")), cmbDIRECTION.FindString(dr.Item("DIRECTION").ToString), -1)
+        cmbKODOP.Items.Clear()
+        DS_KODOP.Clear()
+        If VK.Read_VIDOP_DS(cmbKODOP, DS_KODOP, DefProvDate(1, IIf(tbD_PRED.Text.Trim.Length > 0, tbD_PRED.Text.Trim, tbD_SPR.Text.Trim))) = 0 Then
+            cmbKODOP.SelectedIndex = -1
+        End If
         If IsDBNull(dr.Item("KODOP")) Then
             cmbKODOP.SelectedIndex = -1
             ' The text is cleared along with the index so no earlier text stays in the box.
