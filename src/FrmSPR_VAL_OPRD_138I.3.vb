@@ -80,6 +80,7 @@ Partial Public Class FrmSPR_VAL_OPRD_138I
                     mySqlAdapter.SelectCommand.CommandTimeout = gCommandTimeout
                     ' The procedure must return a result set whose first row has an RC column; an
                     ' empty result raises an exception, which the Catch reports.
+                    DS_tmp.Clear()
                     mySqlAdapter.Fill(DS_tmp)
 
                     nRC = DS_tmp.Tables(0).Rows(0).Item("RC")
