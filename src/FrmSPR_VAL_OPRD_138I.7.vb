@@ -494,6 +494,10 @@ Partial Public Class FrmSPR_VAL_OPRD_138I
                         Exit Function
                     End If
                 Catch ex As Exception
+                    Beep()
+                    MsgBox("Некорректное значение суммы.", MsgBoxStyle.Exclamation, Me.Text)
+                    TabSPR_VAL_OPR.SelectedTab = TabOSNOV
+                    tbSUMK.Focus()
                     Exit Function
                 End Try
             End If
@@ -554,9 +558,9 @@ Partial Public Class FrmSPR_VAL_OPRD_138I
             Mid(cmbDIRECTION.Text.Trim, 1, 1) <> "7" And
             Mid(cmbDIRECTION.Text.Trim, 1, 1) <> "8" And
             (cmbKODOP.Text.Trim = "11100" Or
-             cmbKODOP.Text = "21100" Or
-             cmbKODOP.Text = "23100" Or
-             cmbKODOP.Text = "23110")) Then
+             cmbKODOP.Text.Trim = "21100" Or
+             cmbKODOP.Text.Trim = "23100" Or
+             cmbKODOP.Text.Trim = "23110")) Then
             'ОЖИДАЕМЫЙ СРОК -->
             If tbD_OZHID.Text.Trim.Length > 0 Then
                 Beep()
