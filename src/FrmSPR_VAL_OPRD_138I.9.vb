@@ -24,6 +24,7 @@ Partial Public Class FrmSPR_VAL_OPRD_138I
                     frmTunerVIDOP.Tag = "KODOP_FOR_KREDIT"
             End Select
             frmTunerVIDOP.ShowDialog()
+            frmTunerVIDOP.Dispose()
             sDateForAdd = ""
             ' The date falls back from tbD_PRED to tbD_SPR when tbD_PRED is empty.
             sDateForAdd = DefProvDate(1, IIf(tbD_PRED.Text.Trim.Length > 0, tbD_PRED.Text.Trim, tbD_SPR.Text.Trim))
@@ -304,7 +305,7 @@ Partial Public Class FrmSPR_VAL_OPRD_138I
 
         ' The bank card flag is available only for direction code 2; otherwise it is unticked as
         ' well as locked.
-        If cmbDIRECTION.Text.Length > 0 AndAlso cmbDIRECTION.Text.Trim.Substring(0, 1) = "2" Then
+        If cmbDIRECTION.Text.Trim.Length > 0 AndAlso cmbDIRECTION.Text.Trim.Substring(0, 1) = "2" Then
             chkPRIZ_BCARD.Enabled = True
         Else
             chkPRIZ_BCARD.Checked = False
@@ -320,9 +321,9 @@ Partial Public Class FrmSPR_VAL_OPRD_138I
                                               Mid(Me.cmbDIRECTION.Text.Trim, 1, 1) <> "7" And _
                                               Mid(Me.cmbDIRECTION.Text.Trim, 1, 1) <> "8") _
                                             And (Me.cmbKODOP.Text.Trim = "11100" Or _
-                                                 Me.cmbKODOP.Text = "21100" Or _
-                                                 Me.cmbKODOP.Text = "23100" Or _
-                                                 Me.cmbKODOP.Text = "23110") Then
+                                                 Me.cmbKODOP.Text.Trim = "21100" Or _
+                                                 Me.cmbKODOP.Text.Trim = "23100" Or _
+                                                 Me.cmbKODOP.Text.Trim = "23110") Then
             Me.tbD_OZHID.Enabled = True
         Else
             Me.tbD_OZHID.Text = ""
