@@ -498,6 +498,10 @@ Partial Public Class FrmSPR_VAL_OPRD_181I
                     Exit Function
                 End If
             Catch ex As Exception
+                Beep()
+                MsgBox("Некорректное значение суммы.", MsgBoxStyle.Exclamation, Text)
+                TabSPR_VAL_OPR.SelectedTab = TabOSNOV
+                tbSUMP.Focus()
                 Exit Function
             End Try
         End If
@@ -530,6 +534,10 @@ Partial Public Class FrmSPR_VAL_OPRD_181I
                     Exit Function
                 End If
             Catch ex As Exception
+                Beep()
+                MsgBox("Некорректное значение суммы.", MsgBoxStyle.Exclamation, Text)
+                TabSPR_VAL_OPR.SelectedTab = TabOSNOV
+                tbSUMK.Focus()
                 Exit Function
             End Try
         End If
@@ -615,8 +623,8 @@ Partial Public Class FrmSPR_VAL_OPRD_181I
 
         ' может не быть заполнено
         If Not (cmbPS.Text.Trim.Length > 0 And Mid(cmbDIRECTION.Text.Trim, 1, 1) <> "1" And Mid(cmbDIRECTION.Text.Trim, 1, 1) <> "7" And
-           Mid(cmbDIRECTION.Text.Trim, 1, 1) <> "8" And (cmbKODOP.Text.Trim = "11100" Or cmbKODOP.Text = "21100" Or
-           cmbKODOP.Text = "23100" Or cmbKODOP.Text = "23110")) And tbD_OZHID.Text.Trim.Length > 0 Then
+           Mid(cmbDIRECTION.Text.Trim, 1, 1) <> "8" And (cmbKODOP.Text.Trim = "11100" Or cmbKODOP.Text.Trim = "21100" Or
+           cmbKODOP.Text.Trim = "23100" Or cmbKODOP.Text.Trim = "23110")) And tbD_OZHID.Text.Trim.Length > 0 Then
 
             ' This is the reverse of the rule above. An expected term entered outside those
             ' conditions is rejected rather than ignored.

@@ -671,6 +671,37 @@ Public Class Jobs05_09EditorsTests
     End Sub
 
     <Fact>
+    Public Sub AddOperation_CodeTypedWithATrailingSpace_KeepsTheExpectedDate() ' 8.3, code 21100 typed with a space after it, under a UK
+        Using jobs As New DocumentJobs(db)
+            Dim nPS = NumberOf(jobs, Registered(jobs)).Trim()
+            Dim frm = jobs.Open(Of FrmMDI_VO)(MDI.MDIForm.VO)
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmSPR_VAL_OPRD_181I)(
+                    Sub(d)
+                        d.tbD_PRED.Text = "02.04.2024"
+                        d.cmbDIRECTION.SelectedIndex = d.cmbDIRECTION.FindString("2")
+                        d.tbN_UVED.Text = "15"
+                        d.tbD_UVED.Text = "01.04.2024"
+                        d.tbD_SPR.Text = "01.04.2024"
+                        d.cmbKODS_IN_BANK.SelectedIndex = d.cmbKODS_IN_BANK.FindString("276")
+                        d.cmbPS.SelectedIndex = d.cmbPS.FindString(nPS)
+                        d.cmbKODOP.Text = "21100 "
+                        d.tbD_OZHID.Text = "01.06.2024"
+                        d.cmbVALP.Text = "840"
+                        d.tbSUMP.Text = "10"
+                        d.tbSUMK.Text = "10"
+                        d.cmbPR_PRED_DOC.SelectedIndex = 4
+                        d.cmdAdd.PerformClick()
+                    End Sub)
+                frm.Add("2")
+                Assert.True(answers.Texts.Count = 1 AndAlso answers.Texts(0).Contains("Справка добавлена."), String.Join(" | ", answers.Texts))
+            End Using
+            Dim row = jobs.Rows("SPR_VAL_OPR_SELECT_VO", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Single()
+            Assert.Equal(New Date(2024, 6, 1), CDate(row("D_OZHID")))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub OperationToPayment_OpensThePaymentCardFilledFromTheOperation() ' 8.8, of an operation under a UK
         Using jobs As New DocumentJobs(db)
             Dim nPS = NumberOf(jobs, Registered(jobs)).Trim()
