@@ -35,6 +35,8 @@ Partial Public Class FrmSPR_VAL_OPRD_181I
             End If
 
         End If
+
+        frmTuner.Dispose()
     End Sub
 
     Private Sub BtnAutor_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnAutor.Click
