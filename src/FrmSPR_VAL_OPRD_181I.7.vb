@@ -514,6 +514,7 @@ Partial Public Class FrmSPR_VAL_OPRD_181I
 
                 frmErrors.NameFormFrom = Me.Name
                 CheckSPR_VAL_OPRViolations = CInt(frmErrors.ShowDialog())
+                frmErrors.Dispose()
 
             End If
 
