@@ -32,6 +32,7 @@ Partial Public Class FrmSPR_VAL_OPRD_181I
         If fSchet.NewSchetID <> 0 Then
             Read_Schet2(_resident_id, cmbNumSchet, btnFindSchet, fSchet.NewSchetID)
         End If
+        fSchet.Dispose()
     End Sub
 
     Private Sub btnFindSchet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindSchet.Click
@@ -249,7 +250,7 @@ Partial Public Class FrmSPR_VAL_OPRD_181I
         tbD_SPR_DR_BANK.Enabled = D_SPR_DR_BANK_ENABLED()
         ' Only directions starting with "2" allow the bank card flag. For any other direction the
         ' box is unchecked before it is disabled, so a hidden checked state cannot remain.
-        If cmbDIRECTION.Text.Length > 0 AndAlso cmbDIRECTION.Text.Trim.Substring(0, 1) = "2" Then
+        If cmbDIRECTION.Text.Trim.Length > 0 AndAlso cmbDIRECTION.Text.Trim.Substring(0, 1) = "2" Then
             chkPRIZ_BCARD.Enabled = True
         Else
             chkPRIZ_BCARD.Checked = False
@@ -265,9 +266,9 @@ Partial Public Class FrmSPR_VAL_OPRD_181I
         If cmbPS.Text.Trim.Length > 0 And _
             Mid(cmbDIRECTION.Text.Trim, 1, 1) <> "1" And Mid(cmbDIRECTION.Text.Trim, 1, 1) <> "7" And Mid(cmbDIRECTION.Text.Trim, 1, 1) <> "8" And _
             (cmbKODOP.Text.Trim = "11100" Or _
-            cmbKODOP.Text = "21100" Or _
-            cmbKODOP.Text = "23100" Or _
-            cmbKODOP.Text = "23110") Then
+            cmbKODOP.Text.Trim = "21100" Or _
+            cmbKODOP.Text.Trim = "23100" Or _
+            cmbKODOP.Text.Trim = "23110") Then
             tbD_OZHID.Enabled = True
         Else
             ' tbD_OZHID has no clear-on-disable handler, so its text is cleared here before it is
