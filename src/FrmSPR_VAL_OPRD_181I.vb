@@ -214,6 +214,11 @@ Partial Public Class FrmSPR_VAL_OPRD_181I
             tbD_PRED.Text = If(Not Convert.IsDBNull(svoRow("D_PRED")), Format(svoRow("D_PRED"), "dd.MM.yyyy"), "")
             tbD_PRED_BANK.Text = If(Not Convert.IsDBNull(svoRow("D_PRED_BANK")), Format(svoRow("D_PRED_BANK"), "dd.MM.yyyy"), "")
             tbD_ACCEPT.Text = If(Not Convert.IsDBNull(svoRow("D_ACCEPT")), Format(svoRow("D_ACCEPT"), "dd.MM.yyyy"), "")
+            cmbKODOP.Items.Clear()
+            Me.DS_KODOP.Clear()
+            If Read_VIDOP_DS(cmbKODOP, DS_KODOP, VK.DefProvDate(2, IIf(tbD_PRED.Text.Trim.Length > 0, tbD_PRED.Text.Trim, tbD_SPR.Text.Trim))) = 0 Then
+                cmbKODOP.SelectedIndex = -1
+            End If
 
             If Convert.IsDBNull(svoRow("SCHET_ID")) Then
                 ' A missing account maps to -1 rather than to a list entry.
@@ -357,6 +362,11 @@ Partial Public Class FrmSPR_VAL_OPRD_181I
             Exit Sub
         End If
 
+        If res.DT.Rows.Count = 0 Then
+            Message.Error("Информация о валютной операции не найдена в базе данных.", res.Error, Me.Text)
+            Exit Sub
+        End If
+
         row = res.DT.Rows(0)
 
         ' _spr_id comes from the record itself, so Edit works even when the constructor got no
@@ -381,6 +391,11 @@ Partial Public Class FrmSPR_VAL_OPRD_181I
         ' FindString matches by prefix, so the first direction whose text starts with the stored
         ' value is selected, unlike the exact matches used for the other codes.
         cmbDIRECTION.SelectedIndex = If(Not Convert.IsDBNull(row("DIRECTION")), cmbDIRECTION.FindString(row("DIRECTION").ToString), -1)
+        cmbKODOP.Items.Clear()
+        Me.DS_KODOP.Clear()
+        If Read_VIDOP_DS(cmbKODOP, DS_KODOP, VK.DefProvDate(2, IIf(tbD_PRED.Text.Trim.Length > 0, tbD_PRED.Text.Trim, tbD_SPR.Text.Trim))) = 0 Then
+            cmbKODOP.SelectedIndex = -1
+        End If
         If Convert.IsDBNull(row("KODOP")) Then
             cmbKODOP.SelectedIndex = -1
             cmbKODOP.Text = ""

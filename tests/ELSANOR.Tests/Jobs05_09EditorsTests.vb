@@ -702,6 +702,20 @@ Public Class Jobs05_09EditorsTests
     End Sub
 
     <Fact>
+    Public Sub EditOperation_DeletedMeanwhile_SaysItIsNotFound() ' 8.5, of an operation another user deleted after the list was read
+        Using jobs As New DocumentJobs(db)
+            Dim a = Operation(jobs)
+            Dim frm = jobs.Open(Of FrmMDI_VO)(MDI.MDIForm.VO)
+            jobs.Rows("SPR_VAL_OPR_DELETE_BY_ID", "@RESIDENT_ID", jobs.ResidentID, "@VO_ID", a, "@UID", 1)
+            Using answers As New ModalAnswers()
+                answers.Answer(Of FrmSPR_VAL_OPRD_181I)(Sub(d) d.Close())
+                frm.Edit()
+                Assert.True(answers.Texts.Any(Function(t) t.Contains("не найдена")), String.Join(" | ", answers.Texts))
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub OperationToPayment_OpensThePaymentCardFilledFromTheOperation() ' 8.8, of an operation under a UK
         Using jobs As New DocumentJobs(db)
             Dim nPS = NumberOf(jobs, Registered(jobs)).Trim()
