@@ -50,11 +50,11 @@ Public Class FrmSTAT_ListView
     Private Sub FillGrid()
         Dim FROM_ As Integer = 1
 
-        ' gFrom is set before the query, so it changes even if loading fails.
-        gFrom = "SPR_CONFIRM"
+        ' gFrom is set only after the query succeeds, so it names the source of the rows shown.
+        Dim sFrom As String = "SPR_CONFIRM"
         If Me.rbSPR_CONFIRM_VBK.Checked = True Then
             FROM_ = 2
-            gFrom = "SPR_CONFIRM_VBK"
+            sFrom = "SPR_CONFIRM_VBK"
         End If
 
         Dim cmd As SqlCommand
@@ -68,7 +68,7 @@ Public Class FrmSTAT_ListView
         cmd.Parameters.AddWithValue("@FROM", FROM_)
         ' @INSPR is only sent for the customs-service source; the option box is disabled for the
         ' other.
-        If gFrom = "SPR_CONFIRM" Then
+        If sFrom = "SPR_CONFIRM" Then
             ' Checked means hide forms already in a certificate, which is sent as 0.
             cmd.Parameters.AddWithValue("@INSPR", IIf(chkNotSPR.Checked, 0, 1))
         End If
@@ -85,6 +85,7 @@ Public Class FrmSTAT_ListView
             Exit Sub
         End Try
 
+        gFrom = sFrom
         Me.gvDocs.UpdateDataSource(dt)
     End Sub
     Private Sub btnExit_Click(sender As Object, e As EventArgs) Handles btnExit.Click
