@@ -57,6 +57,7 @@ Public Class FrmSWIFT
     Dim res = BCCAS.Security.Sql.ExecuteQuery(BCCAS.Current.Sql.NewSqlCommand("dbo.SWIFT_SELECT", CommandType.StoredProcedure))
     If res.Status <> BCCAS.Security.ExecuteCommandStatus.Complete Then
       BCCAS.Message.Error("Ошибка чтения информации из таблицы SWIFT.", res.Error, Text)
+      Return
     End If
     If (res.DT.Rows.Count = 0) Then
       BCCAS.Message.Warning("Справочник СВИФТ пустой.", "Заполните справочник.", Text)
@@ -71,6 +72,7 @@ Public Class FrmSWIFT
     Dim res = BCCAS.Security.Sql.ExecuteQuery(BCCAS.Current.Sql.NewSqlCommand("dbo.BIK_SELECT", CommandType.StoredProcedure))
     If res.Status <> BCCAS.Security.ExecuteCommandStatus.Complete Then
       BCCAS.Message.Error("Ошибка чтения информации из таблицы BIK.", res.Error, Text)
+      Return
     End If
     If (res.DT.Rows.Count = 0) Then
       BCCAS.Message.Warning("Справочник БИК пустой.", "Заполните справочник.", Text)
