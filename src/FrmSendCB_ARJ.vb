@@ -105,6 +105,7 @@ Public Class FrmSendCB_ARJ
             ' Old rows are cleared only when the folder is valid. On error the grid gets an empty
             ' table instead.
             DT_Arch.Clear()
+            btnCreateArch.Enabled = True
 
             Dim dirInfo As DirectoryInfo
             Dim files As FileInfo()
@@ -114,15 +115,15 @@ Public Class FrmSendCB_ARJ
 
             ' Список с файлами, содержащихся в каталоге parcPath
             Dim arcList As List(Of FileInfo) = files.Where(Function(f)
-                                                               Select Case f.Name.Substring(0, 3)
+                                                               Select Case If(f.Name.Length >= 3, f.Name.Substring(0, 3), "")
                                                                    Case "ZVB", "ZKR"
                                                                        ' ZVB names carry the bank code one position later
                                                                        ' than ZKR names: eight characters from index 4 for
                                                                        ' ZVB, from index 3 for ZKR. The code is compared
                                                                        ' with REGNB characters 0-3 followed by 5-8, so
                                                                        ' REGNB character 4 is skipped. Any file name
-                                                                       ' shorter than these offsets makes Substring throw.
-                                                                       Return If(f.Name.Substring(0, 3) = "ZVB", f.Name.Substring(4, 8), f.Name.Substring(3, 8)) = BCCAS.Current.Bank.REGNB.Substring(0, 4) & BCCAS.Current.Bank.REGNB.Substring(5, 4)
+                                                                       ' shorter than these offsets does not match.
+                                                                       Return If(f.Name.Substring(0, 3) = "ZVB", If(f.Name.Length >= 12, f.Name.Substring(4, 8), ""), If(f.Name.Length >= 11, f.Name.Substring(3, 8), "")) = BCCAS.Current.Bank.REGNB.Substring(0, 4) & BCCAS.Current.Bank.REGNB.Substring(5, 4)
                                                                    Case Else
                                                                        Return False
                                                                End Select

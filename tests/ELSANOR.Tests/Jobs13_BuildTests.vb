@@ -190,11 +190,16 @@ Public Class Jobs13_BuildTests
         Dim own = "ZVBK10000000_261210_01.ARJ"
         File.WriteAllText(Path.Combine(archives, own), "arj")
         File.WriteAllText(Path.Combine(archives, "ZVBK20000000_261210_01.ARJ"), "arj")
+        ' A file of a short name beside them is no archive of the bank.
+        File.WriteAllText(Path.Combine(archives, "ZV"), "")
         Dim listed As New List(Of String)
         Dim main = MainWindow()
         Try
             Using answers = New ModalAnswers().Answer(Of FrmSendCB_ARJ)(
                 Sub(f)
+                    ' A folder that does not exist, picked first, is refused; the right one picked next serves.
+                    f.tbFilePathWithArc.Text = archives & "_нет"
+                    Run(f, "FillGridArch")
                     f.tbFilePathWithArc.Text = archives
                     Run(f, "FillGridArch")
                     listed.AddRange(f.gridArch.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("FileName").FormattedValue)))
