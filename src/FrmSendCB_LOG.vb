@@ -203,6 +203,7 @@ Public Class FrmSendCB_LOG
         frmDate.ShowDialog()
         ' An empty date from the dialog leaves the current text unchanged.
         Me.tbD_SEND_BEG.Text = IIf(frmDate.sDate.Trim().Length > 0, frmDate.sDate.Trim(), Me.tbD_SEND_BEG.Text)
+        frmDate.Dispose()
     End Sub
 
     Private Sub btnSelD_SEND_END_Click(sender As Object, e As EventArgs) Handles btnSelD_SEND_END.Click
@@ -210,6 +211,7 @@ Public Class FrmSendCB_LOG
         Dim frmDate As FrmMonth = New FrmMonth(dt, False)
         frmDate.ShowDialog()
         Me.tbD_SEND_END.Text = IIf(frmDate.sDate.Trim().Length > 0, frmDate.sDate.Trim(), Me.tbD_SEND_END.Text)
+        frmDate.Dispose()
     End Sub
 
     Private Sub btnClearConditions_Click(sender As Object, e As EventArgs) Handles btnClearConditions.Click
