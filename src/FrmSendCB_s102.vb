@@ -460,7 +460,10 @@ Public Class FrmSendCB_s102
         If intRes <> 0 Then Exit Sub
 
         intRes = MakeTitleProtokol(strNameFileProtokol, intNFileProtokol)
-        If intRes <> 0 Then Exit Sub
+        If intRes <> 0 Then
+            FileClose(intNFileProtokol)
+            Exit Sub
+        End If
 
         ' Выводим часики в поле состояния формы
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
@@ -477,6 +480,8 @@ Public Class FrmSendCB_s102
         Dim lngCountNoError As Long = 0
         Dim lngCountWarning As Long = 0
 
+        btnGo.Enabled = False
+        btnUsl.Enabled = False
         For Each dgRow As DataGridViewRow In gridPS.Rows
 
             ' Value runs from 0 to RowCount - 1 against Maximum RowCount.
@@ -633,6 +638,8 @@ Public Class FrmSendCB_s102
 
             End If
         Next
+        btnGo.Enabled = True
+        btnUsl.Enabled = True
 
         ' Скрываем строку прогресса 
         ProgressBar1.Value = 0
