@@ -513,6 +513,7 @@ Public Class FrmSendCB_s10a
             End If
             NProtokol = MakeTitleProtokol(FNameProtokol, iFileProtokol, iYear, cmbMonth.Text, cmbPeriod.Text)
             If NProtokol <> 0 Then
+                FileClose(iFileProtokol)
                 Exit Sub
             End If
 
@@ -522,6 +523,7 @@ Public Class FrmSendCB_s10a
 
             Dim dt As DataTable = ReadPSForReport(iYear, iMonth, iDekade)
             If dt Is Nothing Then
+                FileClose(iFileProtokol)
                 gbGauge.Text = "Индикатор состояния процесса"
                 gbGauge.Refresh()
                 Cursor.Current = Cursors.Default
@@ -551,6 +553,9 @@ Public Class FrmSendCB_s10a
             ListVBKPathToArchive.Add(strPathVBK)
 
             Dim listVBK As New List(Of String)
+            ' The report button stays disabled while DoEvents runs inside the loop.
+            btnReport.Enabled = False
+            Try
             For Each row As DataRow In dt.Rows
                 iCount += 1
                 ' Maximum is the row count and iCount runs from 1 up to it, so Value stays in
@@ -703,6 +708,9 @@ Public Class FrmSendCB_s10a
                 End If
 
             Next
+            Finally
+                btnReport.Enabled = True
+            End Try
 
             progressReport.Value = 0
             gbGauge.Text = "Индикатор состояния процесса"
@@ -821,6 +829,7 @@ Public Class FrmSendCB_s10a
             ' from the first. VolumeCount counts passes.
             While Not StartArchiving AndAlso VolumeCount < 4
                 VolumeCount += 1
+                ListFilesInHostArchive.Clear()
                 Dim listNameArchFile As New List(Of String)
                 For iArch As Integer = 0 To ListVBKPathToArchive.Count - 1
                     ' 0 asks for a single archive. Otherwise the volume size is numPartMb times
