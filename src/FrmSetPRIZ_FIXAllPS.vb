@@ -97,7 +97,7 @@ Public Class FrmSetPRIZ_FIXAllPS
         End If
 
         FillListPS(lGROUP_ID, lRESIDENT_ID, lWithoutClosePS, DS_PS)
-        gridPS.UpdateDataSource(DS_PS.Tables(0))
+        If DS_PS IsNot Nothing Then gridPS.UpdateDataSource(DS_PS.Tables(0))
 
     End Sub
 
