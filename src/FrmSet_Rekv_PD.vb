@@ -366,6 +366,13 @@ Public Class FrmSet_Rekv_PD
          Exit Sub
       End If
 
+      ' Filling a date field needs a value; an empty one would clear the field instead.
+      If cmbDo.SelectedIndex = 0 AndAlso cmbREKV.SelectedIndex <> 4 AndAlso tbValue.Text.Trim().Length = 0 Then
+         BCCAS.Message.Warning("Не указан(а) " & cmbREKV.Text.Trim() & ".", Me.Text)
+         tbValue.Focus()
+         Exit Sub
+      End If
+
       If gridPD.ChosenRowCount = 0 Then
          BCCAS.Message.Warning("Не выбрано ни одного ПД.", Me.Text)
          Exit Sub
@@ -396,9 +403,8 @@ Public Class FrmSet_Rekv_PD
       Dim NAMER As String = ""
 
       ' On delete, aValue stays empty, and every FILL_ routine sends an empty value as DBNull,
-      ' which clears the field. Filling with a blank tbValue has the same effect, because the
-      ' future-date check skips empty text. Field 4 is a flag, so it is set to "*" rather than a
-      ' date.
+      ' which clears the field. Filling a date field with a blank tbValue is refused above. Field 4
+      ' is a flag, so it is set to "*" rather than a date.
       If cmbDo.SelectedIndex = 0 Then
          If cmbREKV.SelectedIndex = 4 Then
             aValue = "*"

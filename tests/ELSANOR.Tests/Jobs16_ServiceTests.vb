@@ -217,7 +217,8 @@ Public Class Jobs16_ServiceTests
         End Try
     End Sub
     ' 16.6 Mass fill of PD information: the PD of the dates «с … по …» are listed with their UK's number (in the
-    ' correction's list too); the date the statistical form was presented goes onto the chosen PD only.
+    ' correction's list too); the date the statistical form was presented goes onto the chosen PD only, and a fill
+    ' with the date box left blank is refused, so that date stays.
     <Fact>
     Public Sub MassFillPdInfo_SetsTheDateOnTheChosenPd()
         Dim name = "ООО «ПД " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
@@ -243,8 +244,12 @@ Public Class Jobs16_ServiceTests
                         listed = String.Format("{0}", row.Cells("N_PS").Value)
                         f.gridPD.ChooseRow(row.Index, True)
                         Run(f, "btnRun_Click")
+                        f.gridPD.ChooseRow(f.gridPD.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PD_ID").Value) = chosen).Index, True)
+                        f.tbValue.Text = ""
+                        Run(f, "btnRun_Click")
                     End Sub)
                 Run(main, "mnuMassSetPDInfo_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Не указан(а)"))
             End Using
             Assert.Equal({chosen}, dated) ' the PD of January only
             Assert.Equal("16060001/1481/0000/2/1", listed) ' the PD listed with its UK's number
