@@ -3,6 +3,9 @@ Partial Class FrmStreamPrintPSandVBK
 
     'Форма переопределяет dispose для очистки списка компонентов.
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
         MyBase.Dispose(disposing)
     End Sub
 
