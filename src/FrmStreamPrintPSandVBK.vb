@@ -320,6 +320,8 @@ Public Class FrmStreamPrintPSandVBK
         If cmbKodContract.SelectedIndex > 0 And tbN_PS_BEG.Text.Trim.Length = 0 And tbN_PS_END.Text.Trim.Length = 0 Then 'выбран тип контракта (не - ВСЕ), номера не заданы
             ' The contract type is sent as the first character of the combo text.
             sTYPE_PS = Mid$(cmbKodContract.Text.Trim, 1, 1)
+            sN_PS_BEG = ""
+            sN_PS_END = ""
         End If
         If cmbKodContract.SelectedIndex > 0 And (tbN_PS_BEG.Text.Trim.Length > 0 Or tbN_PS_END.Text.Trim.Length > 0) Then 'выбран тип контракта (не - ВСЕ), заданы номера
             sTYPE_PS = Mid$(cmbKodContract.Text.Trim, 1, 1)
