@@ -83,6 +83,12 @@ Public Class FrmStreamPrintSPR_138I
 
     Private Function CheckPrint() As Boolean
         Dim Res As Boolean
+        ' MakeStreamPrintSPR reads the client at SelectedIndex - 1, so a concrete client is required.
+        If cmbResidents.SelectedIndex < 1 Then
+            Message.Information("Выберите Клиента Банка.", Me.Text)
+            cmbResidents.Focus()
+            Return False
+        End If
         If ChkPrintToPrinter.Checked = False AndAlso ChkPrintToFile.Checked = False Then
             Message.Information("Выберите способ печати.", Me.Text)
             ChkPrintToPrinter.Focus()

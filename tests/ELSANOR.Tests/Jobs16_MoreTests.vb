@@ -151,7 +151,8 @@ Public Class Jobs16_MoreTests
     End Sub
     ' 16.20 Stream printing of certificates to files: the client's certificates, listed by the kind chosen (SPD with
     ' their UK, SVO, one under a UK and one under none, listed as SVO) and narrowed by the dates and statuses chosen, are exported as PDFs named after the client's
-    ' INN, the date presented, an SPD's UK number and their numbers into the chosen folder.
+    ' INN, the date presented, an SPD's UK number and their numbers into the chosen folder; with «< все >» clients,
+    ' printing asks for a client.
     <Fact>
     Public Sub StreamPrintCertificates_ExportsTheChosenCertificatesToFiles()
         Dim name = "ООО «Справки " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
@@ -198,9 +199,14 @@ Public Class Jobs16_MoreTests
                         f.chkCreateDirectory.Checked = False
                         f.RadiobtnPDF.Checked = True
                         f.btnPrint.PerformClick()
+                        ' The listed certificates chosen again with «< все >» clients: printing asks for a client.
+                        f.gridSPR.ChooseAllRows(True)
+                        f.cmbResidents.SelectedIndex = 0
+                        f.btnPrint.PerformClick()
                     End Sub)
                 Run(main, "mnuStreamingPrintSPD_Click")
                 Assert.Contains(answers.Texts, Function(t) t.Contains("Потоковая печать документов выполнена"))
+                Assert.Contains("Выберите Клиента Банка", answers.Texts.Last())
             End Using
             Assert.Equal(0, atOpening)
             Assert.Equal({"СПД 9", "СВО 7, СВО 8", "СПД 9, СВО 7, СВО 8", "СПД 9", "СВО 7", "СПД 9, СВО 7", "СВО 8"}, kinds.ToArray())
