@@ -147,7 +147,7 @@ Partial Public Class FrmStreamPrintVBK_SPD
             If FormatDateForEqual(tbD_ACCEPT_SVO_BEG.Text) > FormatDateForEqual(tbD_ACCEPT_SVO_END.Text) Then
                 Beep()
                 MsgBox("Неверный диапазон дат.", MsgBoxStyle.Exclamation, Me.Text)
-                tbD_ACCEPT_SVO_END.Focus()
+                tbD_ACCEPT_SVO_BEG.Focus()
                 Exit Function
             End If
         End If
