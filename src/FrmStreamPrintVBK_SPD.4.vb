@@ -426,6 +426,7 @@ Partial Public Class FrmStreamPrintVBK_SPD
         ' does not trigger a reload.
         Dim frmTuner As New FrmStreamPrintVBK_SPDTuner : FrmStreamPrintVBK_SPDTuner.saveFlag_Update_OK = False
         frmTuner.ShowDialog()
+        frmTuner.Dispose()
         ' Patterns are read again only when the tuner reports a save. The return value is ignored
         ' here because ReadTunerFileName shows its own error message.
         If FrmStreamPrintVBK_SPDTuner.saveFlag_Update_OK = True Then Call ReadTunerFileNameByType()
@@ -453,30 +454,35 @@ Partial Public Class FrmStreamPrintVBK_SPD
         ' An empty sDate leaves the box unchanged. The other month buttons below work the same
         ' way.
         tbD_CLOSE_BEG.Text = IIf(fm.sDate.Trim.Length > 0, fm.sDate.Trim, tbD_CLOSE_BEG.Text)
+        fm.Dispose()
     End Sub
     Private Sub btnMonth_D_OFORM_PEREVOD_BEG_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMonth_D_OFORM_PEREVOD_BEG.Click
         Dim fm As FrmMonth = Nothing
         Dim dt As String = tbD_OFORM_PEREVOD_BEG.Text.Trim
         fm = New FrmMonth(dt, False) : fm.ShowDialog()
         tbD_OFORM_PEREVOD_BEG.Text = IIf(fm.sDate.Trim.Length > 0, fm.sDate.Trim, tbD_OFORM_PEREVOD_BEG.Text)
+        fm.Dispose()
     End Sub
     Private Sub btnMonth_D_PS_MOD_BEG_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMonth_D_PS_MOD_BEG.Click
         Dim fm As FrmMonth = Nothing
         Dim dt As String = tbD_PS_MOD_BEG.Text.Trim
         fm = New FrmMonth(dt, False) : fm.ShowDialog()
         tbD_PS_MOD_BEG.Text = IIf(fm.sDate.Trim.Length > 0, fm.sDate.Trim, tbD_PS_MOD_BEG.Text)
+        fm.Dispose()
     End Sub
     Private Sub btnMonth_D_ACCEPT_SPD_BEG_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMonth_D_ACCEPT_SPD_BEG.Click
         Dim fm As FrmMonth = Nothing
         Dim dt As String = tbD_ACCEPT_SPD_BEG.Text.Trim
         fm = New FrmMonth(dt, False) : fm.ShowDialog()
         tbD_ACCEPT_SPD_BEG.Text = IIf(fm.sDate.Trim.Length > 0, fm.sDate.Trim, tbD_ACCEPT_SPD_BEG.Text)
+        fm.Dispose()
     End Sub
     Private Sub btnMonth_D_ACCEPT_SVO_BEG_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMonth_D_ACCEPT_SVO_BEG.Click
         Dim fm As FrmMonth = Nothing
         Dim dt As String = tbD_ACCEPT_SVO_BEG.Text.Trim
         fm = New FrmMonth(dt, False) : fm.ShowDialog()
         tbD_ACCEPT_SVO_BEG.Text = IIf(fm.sDate.Trim.Length > 0, fm.sDate.Trim, tbD_ACCEPT_SVO_BEG.Text)
+        fm.Dispose()
     End Sub
 #End Region
 
