@@ -270,7 +270,7 @@ Public Class FrmTimerCalc
 
     Private Function DatePlusDaysWork(ByVal FDate As DateTime, ByVal Days As String) As DateTime
 
-        Dim DatePlusDaysW As DateTime
+        Dim DatePlusDaysW As DateTime = FDate
         ' Empty text or "0" returns the start date without calling the database. Other zero
         ' spellings such as "00" still go to the procedure.
         If Days.Trim.Length = 0 Or Days.Trim = "0" Then
@@ -280,7 +280,11 @@ Public Class FrmTimerCalc
 
         ' The text must be in integer form. TextBox1.MaxLength of 4 keeps entered values between
         ' -999 and 9999, inside the Int16 range.
-        Dim DayCount As Integer = Convert.ToInt16(Days.Trim)
+        Dim DayCount As Integer
+        If Not Integer.TryParse(Days.Trim, DayCount) Then
+            DatePlusDaysWork = FDate
+            Exit Function
+        End If
 
         Dim cmdDATE_ADD_WORK_DAYS As SqlCommand
         Dim strectError As BCCAS.Security.ExecuteFunctionInfo

@@ -280,17 +280,20 @@ Public Class Jobs01_ApplicationTests
         Assert.Equal({"", "Импортёры " & tag}, cards)
     End Sub
 
-    ' 1.5 Файл → Расчёт дат: one working day after a Friday is the next Monday; working days between two dates.
+    ' 1.5 Файл → Расчёт дат: one working day after a Friday is the next Monday (a fraction of a day adds none);
+    ' working days between two dates.
     <Fact>
     Public Sub DateCalculator_AddsAndCountsWorkingDays()
         Dim main = MainWindow()
-        Dim added As Date, between As String = Nothing
+        Dim added As Date, fraction As Date, between As String = Nothing
         Using answers = New ModalAnswers().Answer(Of FrmTimerCalc)(
             Sub(f)
                 f.RBWorkDays1.Checked = True
                 f.DateTimePicker4.Value = New Date(2026, 12, 11)
                 f.TextBox1.Text = "1"
                 added = f.DateTimePicker3.Value.Date
+                f.TextBox1.Text = "1,5"
+                fraction = f.DateTimePicker3.Value.Date
                 f.RBWorkDays.Checked = True
                 f.DateTimePicker2.Value = New Date(2026, 12, 11)
                 f.DateTimePicker1.Value = New Date(2026, 12, 18)
@@ -304,6 +307,7 @@ Public Class Jobs01_ApplicationTests
             Assert.Empty(answers.Texts)
         End Using
         Assert.Equal(New Date(2026, 12, 14), added)
+        Assert.Equal(New Date(2026, 12, 11), fraction)
         Assert.Equal("5", between)
     End Sub
 
