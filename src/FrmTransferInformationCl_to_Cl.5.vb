@@ -250,10 +250,11 @@ Partial Public Class FrmTransferInformationCl_to_Cl
     End Sub
 
     Private Sub wTransfer_RunWorkerCompleted(sender As System.Object, e As System.ComponentModel.RunWorkerCompletedEventArgs)
-        Dim protocol As String = e.Result(0)
-        Dim LenText As String = e.Result(1)
+        Dim protocol As String = If(e.Error Is Nothing, CStr(e.Result(0)), "")
+        Dim LenText As String = If(e.Error Is Nothing, CStr(e.Result(1)), e.Error.Message)
         Dim FilePath As String = ""
-        ' The protocol is empty only when the counts before the move could not be read.
+        ' The protocol is empty only when the counts before the move could not be read or the
+        ' background work itself ended with an exception.
         If protocol.Length > 0 Then
             ' A trailing backslash is trimmed so exactly one separator is placed before the file
             ' name. The timestamp to the second keeps each run's file separate.
