@@ -66,9 +66,9 @@ Public Class FrmTuner321P
                 If Frm321P.sCount_CHECK_11030_11050_11060_PERMANENT_5.Trim.Length > 0 Then
                     tbCount_CHECK_11030_11050_11060_PERMANENT_5.Text = Frm321P.sCount_CHECK_11030_11050_11060_PERMANENT_5.Trim
                 Else
-                    ' This box's state follows whether a count is stored, not the check flag.
+                    ' This box's state follows the check flag.
                     ' Ticking the check later enables it again through CheckedChanged.
-                    tbCount_CHECK_11030_11050_11060_PERMANENT_5.Enabled = False
+                    tbCount_CHECK_11030_11050_11060_PERMANENT_5.Enabled = chkCHECK_11030_11050_11060_PERMANENT_5.Checked
                     tbCount_CHECK_11030_11050_11060_PERMANENT_5.Text = ""
                 End If
 
@@ -81,7 +81,7 @@ Public Class FrmTuner321P
                 If Frm321P.sCount_CHECK_11030_11050_11060_6.Trim.Length > 0 Then
                     tbCount_CHECK_11030_11050_11060_6.Text = Frm321P.sCount_CHECK_11030_11050_11060_6.Trim
                 Else
-                    tbCount_CHECK_11030_11050_11060_6.Enabled = False
+                    tbCount_CHECK_11030_11050_11060_6.Enabled = chkCHECK_11030_11050_11060_6.Checked
                     tbCount_CHECK_11030_11050_11060_6.Text = ""
                 End If
 
@@ -338,7 +338,10 @@ ErrH:
                     Exit Function
                 End If
             Catch ex As Exception
-                ' Text that CDbl cannot convert ends validation with False and shows no message.
+                ' Text that CDbl cannot convert ends validation with False, with a message and focus.
+                Beep()
+                MsgBox("Некорректное значение суммы.", MsgBoxStyle.Exclamation, Me.Text)
+                tbSUM_CHECK_LIMIT_SUM_PS.Focus()
                 Exit Function
             End Try
         End If
@@ -364,6 +367,9 @@ ErrH:
                     Exit Function
                 End If
             Catch ex As Exception
+                Beep()
+                MsgBox("Некорректное значение суммы.", MsgBoxStyle.Exclamation, Me.Text)
+                tbSUM_CHECK_LIMIT_SUM.Focus()
                 Exit Function
             End Try
         End If
@@ -386,6 +392,9 @@ ErrH:
                     Exit Function
                 End If
             Catch ex As Exception
+                Beep()
+                MsgBox("Некорректное значение количества дней.", MsgBoxStyle.Exclamation, Me.Text)
+                tbCount_CHECK_11030_11050_11060_PERMANENT_5.Focus()
                 Exit Function
             End Try
         End If
@@ -404,6 +413,9 @@ ErrH:
                     Exit Function
                 End If
             Catch ex As Exception
+                Beep()
+                MsgBox("Некорректное значение количества дней.", MsgBoxStyle.Exclamation, Me.Text)
+                tbCount_CHECK_11030_11050_11060_6.Focus()
                 Exit Function
             End Try
         End If
