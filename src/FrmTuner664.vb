@@ -245,11 +245,11 @@ Public Class FrmTuner664
     End Sub
 
     ''' <summary>
-    ''' Depends only on Count_664_TUNER. It is called after each change because the row count may
+    ''' Depends on Count_664_TUNER and on whether the user is an audit user. It is called after each change because the row count may
     ''' have changed.
     ''' </summary>
     Private Sub DefEnabledButton()
-        If Count_664_TUNER > 0 Then
+        If Count_664_TUNER > 0 AndAlso Not BCCAS.Current.User.IsAUDIT Then
             btnEdit.Enabled = True
             btnDel.Enabled = True
             btnDelAll.Enabled = True
@@ -481,8 +481,9 @@ Public Class FrmTuner664
     End Sub
 
     Private Sub Grid_Tuner664_DoubleClick(sender As Object, e As System.EventArgs) Handles Grid_Tuner664.DoubleClick
-        ' A double-click with no current row, such as on an empty grid, does not open the editor.
-        If Grid_Tuner664.CurrentRowIndex < 0 Then
+        ' A double-click with no current row, such as on an empty grid, or by an audit user, does
+        ' not open the editor.
+        If Grid_Tuner664.CurrentRowIndex < 0 OrElse Not btnEdit.Enabled Then
             Exit Sub
         End If
 
