@@ -14,6 +14,7 @@ Public Class FrmTunerOplataD
         ' Modal, so this dialog waits until the operation-code settings are closed. Nothing on
         ' this form is reloaded afterwards.
         frm.ShowDialog()
+        frm.Dispose()
         frm = Nothing
     End Sub
 
