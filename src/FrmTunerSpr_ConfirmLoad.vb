@@ -218,7 +218,7 @@ Public Class FrmTunerSpr_ConfirmLoad
         Dim SaveAutoFillP As Boolean = SaveParamAutoFill()
 
         'Сохранение Контроля на дублирование
-        SaveParamDouble()
+        If Not TabDouble.IsDisposed Then SaveParamDouble()
 
         'Сохранение Прочего
         SaveParamOther()
