@@ -102,6 +102,7 @@ Public Class FrmTunerUVED_ALL_VAL
                 ChkListBox1.Items.Add("E-mail Клиента Банка")
             End If
         End If
+        Call SetBtns()
     End Sub
     Private Sub BtnUpBegin_Click(sender As System.Object, e As System.EventArgs) Handles BtnUpBegin.Click
         blnNeedDefEnabled = False
