@@ -117,6 +117,7 @@ Public Class FrmTunerUVED_NO_VIOLATIONS
             End If
 
         End If
+        Call SetBtns()
 
     End Sub
 
