@@ -136,6 +136,7 @@ Public Class FrmTunerUVED_VAL
                 ChkListBox1.Items.Add("E-mail Клиента Банка")
             End If
         End If
+        Call SetBtns()
     End Sub
 
     Private Sub BtnUpBegin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnUpBegin.Click
@@ -556,6 +557,9 @@ Public Class FrmTunerUVED_VAL
             If chkPADL_NPP.Checked = True Then
                 lblCount_Symbols.Enabled() = True
                 NumUpDnCount_Symbols.Enabled() = True
+            Else
+                lblCount_Symbols.Enabled() = False
+                NumUpDnCount_Symbols.Enabled() = False
             End If
         End If
         MakeFileName()
