@@ -264,7 +264,7 @@ Public Class FrmUK_Close
                 Else
                     Dim pathF As String = ""
                     ' A trailing backslash is removed before the existence test.
-                    If tbPathToFile.Text.Substring(tbPathToFile.Text.Trim.Length - 1, 1) = "\" Then
+                    If tbPathToFile.Text.Trim.Substring(tbPathToFile.Text.Trim.Length - 1, 1) = "\" Then
                         pathF = tbPathToFile.Text.Trim.Substring(0, tbPathToFile.Text.Trim.Length - 1)
                     Else
                         pathF = tbPathToFile.Text.Trim
@@ -416,7 +416,7 @@ Public Class FrmUK_Close
                         tb8_OGRN.Text = ""
                         tb8_DGR.Text = ""
                     Else
-                        cnt = If(tb8_OGRN.Text.Length = 0, tb8_OGRN, tb8_DGR)
+                        cnt = If(tb8_OGRN.Text.Length > 0, tb8_OGRN, tb8_DGR)
                         Throw New Exception("")
                     End If
                 End If
