@@ -11,8 +11,8 @@ Partial Public Class FrmUK_Contract
     Inherits System.Windows.Forms.Form
 
     Private Function U172CreateRequest(ByVal info_result As Integer) As Boolean
+        Dim nRequestNPP As Integer = -1
         Try
-            Dim nRequestNPP As Integer = -1
             Cursor = Cursors.WaitCursor
             tab172U.Enabled = False
 
@@ -146,6 +146,9 @@ Partial Public Class FrmUK_Contract
 
         Catch ex As Exception
             Message.Error("Ошибка при формировании запроса на предоставление сведений.", ex, Text)
+            If nRequestNPP <> -1 Then
+                U172DeleteRequest(nRequestNPP)
+            End If
             Return False
         Finally
             ' Runs on every exit, including the early Return False paths, so the tab is never left
