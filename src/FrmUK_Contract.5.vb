@@ -168,7 +168,7 @@ Partial Class FrmUK_Contract
                         tb8_OGRN.Text = ""
                         tb8_DGR.Text = ""
                     Else
-                        findControl = If(tb8_OGRN.Text.Length = 0, tb8_OGRN, tb8_DGR)
+                        findControl = If(tb8_OGRN.Text.Length > 0, tb8_OGRN, tb8_DGR)
                         Throw New Exception("")
                     End If
                 End If
@@ -240,7 +240,9 @@ Partial Class FrmUK_Contract
 #Region "Перевод"
     Private Sub gridPerevod_CellDoubleClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles gridPerevod.CellDoubleClick
         If gridPerevod.CurrentRow Is Nothing Then Return
-        Call (New FrmUK_Perevod(Action.Edit, gridPerevod)).ShowDialog()
+        Using frm = New FrmUK_Perevod(Action.Edit, gridPerevod)
+            frm.ShowDialog()
+        End Using
     End Sub
 
     ''' <summary>
@@ -280,12 +282,16 @@ Partial Class FrmUK_Contract
     End Sub
 
     Private Sub btnAddPerevod_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnAddPerevod.Click
-        Call (New FrmUK_Perevod(Action.Insert, gridPerevod)).ShowDialog()
+        Using frm = New FrmUK_Perevod(Action.Insert, gridPerevod)
+            frm.ShowDialog()
+        End Using
     End Sub
 
     Private Sub btnEditPerevod_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnEditPerevod.Click
         If gridPerevod.CurrentRow Is Nothing Then Return
-        Call (New FrmUK_Perevod(Action.Edit, gridPerevod)).ShowDialog()
+        Using frm = New FrmUK_Perevod(Action.Edit, gridPerevod)
+            frm.ShowDialog()
+        End Using
     End Sub
 
     Private Sub btnRemovePerevod_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnRemovePerevod.Click
@@ -475,9 +481,13 @@ Partial Class FrmUK_Contract
     ''' </summary>
     Private Sub Oplata_Add(ByVal OPLATA_TYPE As Integer)
         If OPLATA_TYPE = 0 Then
-            Call (New FrmOplataD(Action.Insert, _resident_id, 0, _ps_id, 0)).ShowDialog()
+            Using frm = New FrmOplataD(Action.Insert, _resident_id, 0, _ps_id, 0)
+                frm.ShowDialog()
+            End Using
         Else
-            Call (New FrmOplata_VBKD(_resident_id, _ps_id, 0)).ShowDialog()
+            Using frm = New FrmOplata_VBKD(_resident_id, _ps_id, 0)
+                frm.ShowDialog()
+            End Using
         End If
         ReadOplata()
     End Sub
@@ -487,9 +497,13 @@ Partial Class FrmUK_Contract
         If gridOplata.CurrentRow Is Nothing Or MDI.IsAccess(MDI.MDIForm.Oplata, User.Access.Update) = False Then Return
 
         If gridOplata.CurrentRow.Cells("OPLATA_TYPE").FormattedValue = 1 Then
-            Call (New FrmOplata_VBKD(_resident_id, _ps_id, gridOplata.CurrentRow.Cells("OPL_ID").FormattedValue)).ShowDialog()
+            Using frm = New FrmOplata_VBKD(_resident_id, _ps_id, gridOplata.CurrentRow.Cells("OPL_ID").FormattedValue)
+                frm.ShowDialog()
+            End Using
         Else
-            Call (New FrmOplataD(Action.Edit, _resident_id, gridOplata.CurrentRow.Cells("OPL_ID").FormattedValue, _ps_id, 0)).ShowDialog()
+            Using frm = New FrmOplataD(Action.Edit, _resident_id, gridOplata.CurrentRow.Cells("OPL_ID").FormattedValue, _ps_id, 0)
+                frm.ShowDialog()
+            End Using
         End If
         ReadOplata()
     End Sub

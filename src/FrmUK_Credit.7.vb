@@ -409,8 +409,9 @@ Partial Public Class FrmUK_Credit
 
     Private Sub gridPerevod_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles gridPerevod.CellDoubleClick
         If Not gridPerevod.CurrentRow Is Nothing Then
-            Dim frm As New FrmUK_Perevod(Action.Edit, gridPerevod)
-            frm.ShowDialog()
+            Using frm As New FrmUK_Perevod(Action.Edit, gridPerevod)
+                frm.ShowDialog()
+            End Using
         End If
     End Sub
 
@@ -447,14 +448,16 @@ Partial Public Class FrmUK_Credit
     End Sub
 
     Private Sub btnAddPerevod_Click(sender As Object, e As EventArgs) Handles btnAddPerevod.Click
-        Dim frm As New FrmUK_Perevod(Action.Add, gridPerevod)
-        frm.ShowDialog()
+        Using frm As New FrmUK_Perevod(Action.Add, gridPerevod)
+            frm.ShowDialog()
+        End Using
     End Sub
 
     Private Sub btnEditPerevod_Click(sender As Object, e As EventArgs) Handles btnEditPerevod.Click
         If Not gridPerevod.CurrentRow Is Nothing Then
-            Dim frm As New FrmUK_Perevod(Action.Edit, gridPerevod)
-            frm.ShowDialog()
+            Using frm As New FrmUK_Perevod(Action.Edit, gridPerevod)
+                frm.ShowDialog()
+            End Using
         End If
     End Sub
     Private Sub btnRemovePerevod_Click(sender As Object, e As EventArgs) Handles btnRemovePerevod.Click

@@ -77,11 +77,13 @@ Partial Public Class FrmUK_Credit
     End Sub
     Private Sub Oplata_Add(OPLATA_TYPE As Integer)
         If OPLATA_TYPE = 0 Then
-            Dim FrmOplD = New FrmOplataD(Action.Insert, _resident_id, 0, _ps_id, 0)
-            FrmOplD.ShowDialog()
+            Using FrmOplD = New FrmOplataD(Action.Insert, _resident_id, 0, _ps_id, 0)
+                FrmOplD.ShowDialog()
+            End Using
         Else
-            Dim FrmOplD = New FrmOplata_VBKD(_resident_id, _ps_id, 0)
-            FrmOplD.ShowDialog()
+            Using FrmOplD = New FrmOplata_VBKD(_resident_id, _ps_id, 0)
+                FrmOplD.ShowDialog()
+            End Using
         End If
         ReadOplata()
     End Sub
@@ -92,11 +94,13 @@ Partial Public Class FrmUK_Credit
         ' Type 1 goes to the VBK form and every other type to the standard payment form;
         ' Oplata_Delete uses the same split.
         If gridOplata.CurrentRow.Cells("OPLATA_TYPE").FormattedValue = 1 Then
-            Dim FrmOplD = New FrmOplata_VBKD(_resident_id, _ps_id, gridOplata.CurrentRow.Cells("OPL_ID").FormattedValue)
-            FrmOplD.ShowDialog()
+            Using FrmOplD = New FrmOplata_VBKD(_resident_id, _ps_id, gridOplata.CurrentRow.Cells("OPL_ID").FormattedValue)
+                FrmOplD.ShowDialog()
+            End Using
         Else
-            Dim FrmOplD = New FrmOplataD(Action.Edit, _resident_id, gridOplata.CurrentRow.Cells("OPL_ID").FormattedValue, _ps_id, 0)
-            FrmOplD.ShowDialog()
+            Using FrmOplD = New FrmOplataD(Action.Edit, _resident_id, gridOplata.CurrentRow.Cells("OPL_ID").FormattedValue, _ps_id, 0)
+                FrmOplD.ShowDialog()
+            End Using
         End If
         ReadOplata()
     End Sub
