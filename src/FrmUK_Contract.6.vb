@@ -311,13 +311,14 @@ Partial Public Class FrmUK_Contract
 
         tabs.SuspendLayout() 'начало подавления обновлений интерфейса, чтобы убрать мерцание
 
+        ' The signatory combo box texts are saved before the tab pages are removed and put back
+        ' after the rebuild, so switching sections does not lose what was typed.
+        TunerComboboxWithDS(0)
+
         ' Every section swaps in its own tab pages, so the strip is emptied first. Otherwise tabs
         ' from the previous section would stay visible.
         tabs.TabPages.Clear()    ' удаляем все закладки ТабПейдж чтобы потом добавить т.к. у каждого раздела карточки свой набор вкладок
 
-        ' The signatory combo box texts are saved before the tab pages are removed and put back
-        ' after the rebuild, so switching sections does not lose what was typed.
-        TunerComboboxWithDS(0)
         Cursor = Cursors.WaitCursor
         Select Case c.SelectedValue
             'Раздел 1 карточки УКДО '-------------------------------------------------------

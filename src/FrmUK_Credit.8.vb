@@ -460,11 +460,11 @@ Partial Public Class FrmUK_Credit
             End If
         End If
         tabs.SuspendLayout()
-        tabs.TabPages.Clear()
         ' The texts of the three authorised-person combos are saved before the pages are removed.
         ' TunerComboboxWithDS(1) at the end puts them back after the new pages are added, so both
         ' calls must stay around the rebuild.
         TunerComboboxWithDS(0)
+        tabs.TabPages.Clear()
         Me.Cursor = Cursors.WaitCursor
         ' Each section's grid is read only on its first visit, while its DataSource is still
         ' Nothing. R1 and DOP load nothing here. An unknown value leaves the tab control empty.
