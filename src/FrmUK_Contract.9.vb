@@ -18,6 +18,7 @@ Partial Public Class FrmUK_Contract
         ' Kept so a failed save can restore it. On Add, _ps_id is overwritten with the new id
         ' before later steps run, and the rollback would leave that id pointing at nothing.
         Dim PS_ID_old As Integer = _ps_id
+        Dim MOD_ID_V_old = [GLOBAL].MOD_ID_V
         Dim cmd As SqlCommand = Current.Sql.NewSqlCommand("", CommandType.StoredProcedure)
         ' One return-value parameter is shared by every call. Each call clears the collection
         ' before re-adding it, so it belongs to only one collection at a time. Every status check
@@ -264,6 +265,7 @@ Partial Public Class FrmUK_Contract
             ' failed, so there is nothing to roll back.
             If Not cmd.Transaction Is Nothing Then cmd.Transaction.Rollback()
             _ps_id = PS_ID_old
+            [GLOBAL].MOD_ID_V = MOD_ID_V_old
             Message.Error("Не удалось сохранить информацию.", ex, Text)
             Return False
         Finally
