@@ -9,6 +9,7 @@ Partial Public Class FrmUK_Credit
     Private Function SaveUKInfo() As Boolean
         Dim errMsg As String = ""
         Dim ps_id = _ps_id ''номер постановки на учёт на случай если PS_ID не будет сохранён (при нарушении целостности выполнения части процедур сохранения)
+        Dim mod_id_v = [GLOBAL].MOD_ID_V
 
         Dim cmd As New SqlClient.SqlCommand
         ' The Open below and the Close in Finally pair up on this connection. Open throws if the
@@ -266,6 +267,7 @@ Partial Public Class FrmUK_Credit
             ' record inserted on Add.
             If cmd.Transaction IsNot Nothing Then cmd.Transaction.Rollback()
             _ps_id = ps_id ''попытка сбросить номер постановки на учёт для передачи на вторую закладку
+            [GLOBAL].MOD_ID_V = mod_id_v
             Message.Error("Не удалось сохранить информацию.", ex, Me.Text) : Return False
         Finally
             ' Runs after both commit and rollback, leaving the connection closed for the next
