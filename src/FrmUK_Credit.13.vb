@@ -253,6 +253,7 @@ Partial Public Class FrmUK_Credit
         Catch ex As Exception
             Common.MsgError("Ошибка при выполнении процедуры PS_CHECK_VIOLATIONS." & vbNewLine & _
             ex.ToString, Me.Text)
+            CheckViolations = DialogResult.Abort
         Finally
             gConString.Close()
         End Try
