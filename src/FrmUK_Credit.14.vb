@@ -22,6 +22,8 @@ Partial Public Class FrmUK_Credit
                 If IsSelectViolation(DS_VIOLATIONS.Tables(0).Rows(MyRow1).Item("N_ACCEPT_AKT").ToString.Trim.ToUpper(), _
                              DS_VIOLATIONS.Tables(0).Rows(MyRow1).Item("N_PUNKT").ToString.Trim.ToUpper(), Me) Then
 
+                    MyDataSet.Clear()
+
 
                     Dim AdapterVIOLATIONS_INSERT As New SqlClient.SqlDataAdapter("EXECUTE VIOLATIONS_INSERT " & _
                                 "@BANK_ID" & vbTab & "            = " & Current.Bank.ID & ",  " & _
@@ -96,6 +98,8 @@ Partial Public Class FrmUK_Credit
 
                 If IsSelectViolation(DS_VIOLATIONS_PS_MOD.Tables(0).Rows(MyRow1).Item("N_ACCEPT_AKT").ToString.Trim.ToUpper(), _
                              DS_VIOLATIONS_PS_MOD.Tables(0).Rows(MyRow1).Item("N_PUNKT").ToString.Trim.ToUpper(), Me) Then
+
+                    MyDataSet.Clear()
 
 
                     Dim AdapterVIOLATIONS_INSERT As New SqlClient.SqlDataAdapter("EXECUTE VIOLATIONS_INSERT " & _
