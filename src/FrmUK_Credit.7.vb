@@ -176,7 +176,7 @@ Partial Public Class FrmUK_Credit
                         tb8_OGRN.Text = ""
                         tb8_DGR.Text = ""
                     Else
-                        ctrl = If(tb8_OGRN.Text.Length = 0, tb8_OGRN, tb8_DGR)
+                        ctrl = If(tb8_OGRN.Text.Length > 0, tb8_OGRN, tb8_DGR)
                         ' The empty message makes the catch skip the warning, because the user has
                         ' just answered the question. Focus still moves to ctrl.
                         Throw New Exception("")
@@ -329,7 +329,7 @@ Partial Public Class FrmUK_Credit
 
             'код основания формирования задолженности по основному долгу
 
-            Dim KODCONTR = cmbContractCode.Text.Substring(0, 1)
+            Dim KODCONTR = If(cmbContractCode.Text.Length > 0, cmbContractCode.Text.Substring(0, 1), "")
             Dim sInitDebtKOD = If(cmbINITIAL_DEBT_KOD.Text.Length > 0, cmbINITIAL_DEBT_KOD.Text.Substring(0, 1), "")
             If sInitDebtKOD <> "" Then
 
