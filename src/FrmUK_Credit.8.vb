@@ -32,7 +32,7 @@ Partial Public Class FrmUK_Credit
 
     End Function
     Private Sub gridZaim_CurrentCellChanged(sender As System.Object, e As System.EventArgs) Handles gridZaim.CurrentCellChanged
-        If gridZaim.CurrentRow Is Nothing Then Exit Sub
+        If gridZaim.CurrentRow Is Nothing AndAlso gridZaim.RowCount > 0 Then Exit Sub
 
         btnZaimAdd.Enabled = True
         btnZaimEdit.Enabled = True
