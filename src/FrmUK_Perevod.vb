@@ -20,8 +20,8 @@ Public Class FrmUK_Perevod
     Private ReadOnly Property IsFirstRow() As Boolean
         Get
             ' An insert into an empty grid counts as the first row, and so does editing row 0.
-            Return (_userOperation = Action.Insert And _gridPerevod.RowCount = 0) Or
-                    (_userOperation = Action.Edit And _gridPerevod.CurrentRow.Index = 0)
+            Return (_userOperation = Action.Insert AndAlso _gridPerevod.RowCount = 0) OrElse
+                    (_userOperation = Action.Edit AndAlso _gridPerevod.CurrentRow.Index = 0)
         End Get
     End Property
 
@@ -156,7 +156,7 @@ Public Class FrmUK_Perevod
         Try
             current = Me.tbREGNB1
             Dim REGNB As String = Me.tbREGNB1.Text.Trim & "/" & Me.tbREGNB2.Text.Trim
-            If REGNB = "" Then Throw New Exception("Отсутствует регистрационный номер банка УК.")
+            If REGNB = "/" Then Throw New Exception("Отсутствует регистрационный номер банка УК.")
             ' Accepts either four digits, a slash and four digits, or "0000/GU" followed by two
             ' digits.
             If System.Text.RegularExpressions.Regex.IsMatch(REGNB, "^(([0-9]{4}/[0-9]{4})|(0000/GU[0-9]{2}))$") = False Then

@@ -535,4 +535,29 @@ Public Class Jobs06_UkMoreTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub TransferList_ItsFirstRowIsAddedWhenEmpty() ' the card's «Перевод»: its only row removed («Да»), «Добавить» pressed, «Сохранить» without and with the bank's number
+        Using jobs As New DocumentJobs(db)
+            jobs.RegisterUK()
+            Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)
+            Dim rows As String() = Nothing
+            jobs.Driving(Of FrmUK_Contract)(Sub() frm.Edit(),
+                Sub(card) OnCard(card, Sub()
+                                           card.gridPerevod.SetCurrentRow(0)
+                                           DocumentJobs.Handler(card, "btnRemovePerevod_Click", card, EventArgs.Empty)
+                                           WhenOpen(Of FrmUK_Perevod)(Sub(p)
+                                                                          DocumentJobs.Handler(p, "btnSave_Click", p, EventArgs.Empty)
+                                                                          p.tbREGNB1.Text = "2222"
+                                                                          p.tbREGNB2.Text = "0000"
+                                                                          DocumentJobs.Handler(p, "btnSave_Click", p, EventArgs.Empty)
+                                                                          If Not p.IsDisposed Then p.Close()
+                                                                      End Sub)
+                                           DocumentJobs.Handler(card, "btnAddPerevod_Click", card, EventArgs.Empty)
+                                           rows = card.gridPerevod.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("REGNB").Value)).ToArray()
+                                       End Sub), DialogResult.Yes)
+            Assert.True(jobs.Messages.Any(Function(m) m.Contains("Отсутствует регистрационный номер банка УК.")), String.Join(" | ", jobs.Messages))
+            Assert.Equal({"2222/0000"}, rows)
+        End Using
+    End Sub
+
 End Class
