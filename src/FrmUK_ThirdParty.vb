@@ -148,10 +148,16 @@ Public Class FrmUK_ThirdParty
                 Throw New Exception("Укажите код страны третьего лица.")
             End If
 
+            'Код страны должен присутствовать в справочнике (сообщение уже выдано при проверке поля)
+            If cmbKODS.FindStringExact(cmbKODS.Text.Trim) = -1 Then
+                ctrl = cmbKODS
+                Throw New Exception(String.Empty)
+            End If
+
             'Проверка сведений для ВБК по уникальности всех реквизитов (наименование + ИНН+ кода страны)
             If _grid.Rows.Cast(Of DataGridViewRow).Any(Function(r) (_userOperation = Action.Insert Or (_userOperation = Action.Edit And r.Cells("ID").Value <> _grid.CurrentRow.Cells("ID").Value)) _
                 AndAlso r.Cells("NAME_9").Value = tbNAME.Text.Trim _
-                AndAlso r.Cells("INN").Value = tbINN.Text.Trim _
+                AndAlso Convert.ToString(r.Cells("INN").Value) = tbINN.Text.Trim _
                 AndAlso r.Cells("KODS_9").Value = cmbKODS.Text.Trim) Then
                 ctrl = tbNAME
                 Throw New Exception("Информация о третьем лице с данными реквизитами (наименование, ИНН, код страны) уже существует в ВБК.")
