@@ -90,7 +90,7 @@ Public Class FrmUK_Transh
                 Me.cmbVALK.SelectedItem = DirectCast(cmbVALK.Items, IEnumerable).Cast(Of DataRowView).FirstOrDefault(Function(r) r("KOD") = _gridTransh.Item("TRANSH_VALK", idxRow).FormattedValue)
                 Me.cmbNameVALK.SelectedItem = DirectCast(cmbNameVALK.Items, IEnumerable).Cast(Of DataRowView).FirstOrDefault(Function(r) r("KOD") = _gridTransh.Item("TRANSH_VALK", idxRow).FormattedValue)
                 Me.tbSUM_TR.Text = gridTransh.Item("SUM_TR", idxRow).FormattedValue
-                Me.cmbKODP.SelectedItem = DirectCast(cmbKODP.Items, IEnumerable).Cast(Of DataRowView).FirstOrDefault(Function(r) r("KOD") = _gridTransh.Item("KODP", idxRow).FormattedValue)
+                Me.cmbKODP.SelectedItem = DirectCast(cmbKODP.Items, IEnumerable).OfType(Of DataRowView).FirstOrDefault(Function(r) r("KOD") = _gridTransh.Item("KODP", idxRow).FormattedValue)
                 Me.tbD_OZHID.Text = gridTransh.Item("TRANSH_D_OZHID", idxRow).FormattedValue
         End Select
 
@@ -165,6 +165,8 @@ Public Class FrmUK_Transh
             cntrlFocused = cmbVALK
             If cmbVALK.Text.Trim.Length = 0 Then
                 Throw New Exception("Укажите код валюты кредитного договора.")
+            ElseIf cmbVALK.FindStringExact(cmbVALK.Text) = -1 Then
+                Throw New Exception("Код валюты " & cmbVALK.Text & " отсутствует в справочнике.")
             ElseIf Not cmbVALK.Text.Trim = _valk AndAlso
                     BCCAS.Message.Question("Код валюты кредитного договора в информации транша не соответствует коду валюты цены кредитного договора.",
                                             "Продолжить?", Me.Text, True) =
