@@ -389,6 +389,7 @@ Partial Public Class FrmUVED_ALL_173_19_1_SROK
         ' an earlier session from triggering a reload when the user cancels.
         FrmTunerUVED_ALL_173_19_1_SROK.saveFlag_Update_OK = False
         myFrmTunerUVED_ALL_173_19_1_SROK.ShowDialog()
+        myFrmTunerUVED_ALL_173_19_1_SROK.Dispose()
         If FrmTunerUVED_ALL_173_19_1_SROK.saveFlag_Update_OK Then
             ReadTunerFileName()
         End If
@@ -463,6 +464,7 @@ Partial Public Class FrmUVED_ALL_173_19_1_SROK
     Private Sub btnShowJournal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnShowJournal.Click
         Dim frmLog As New FrmUVED_ALL_173_19_1_SROK_LOG()
         frmLog.ShowDialog()
+        frmLog.Dispose()
         ' The selection is rerun after the journal closes so the grid reflects any changes made
         ' there.
         btnSelect_Click(sender, System.EventArgs.Empty)
