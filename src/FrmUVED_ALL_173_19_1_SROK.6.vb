@@ -218,6 +218,7 @@ Partial Public Class FrmUVED_ALL_173_19_1_SROK
             .NameReport = NameReport.Trim
         End With
         FrmTunerRekvResident.ShowDialog()
+        FrmTunerRekvResident.Dispose()
         ' The resident settings are reloaded however the dialog was closed.
         ReadFromIniRekvResident()
     End Sub
@@ -227,6 +228,7 @@ Partial Public Class FrmUVED_ALL_173_19_1_SROK
         ' dialog would otherwise trigger a reload without any save.
         FrmTunerUVED_ALL_173_19_1_SROK_VBK.saveFlag_Update_OK = False
         FrmTunerUVED_JurLico_173_19_1_SROK_VBK.ShowDialog()
+        FrmTunerUVED_JurLico_173_19_1_SROK_VBK.Dispose()
         ' The settings are reloaded only if the dialog reports that they were saved.
         If FrmTunerUVED_ALL_173_19_1_SROK_VBK.saveFlag_Update_OK Then
             ReadTunerFileName_VBK()
