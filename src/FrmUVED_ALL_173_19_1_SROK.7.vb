@@ -18,6 +18,7 @@ Partial Public Class FrmUVED_ALL_173_19_1_SROK
         FrmTunerUVED_ALL_173_19_1_SROK_DETAILS.saveFlag_Update_OK = False
 
         frmTuner.ShowDialog()
+        frmTuner.Dispose()
 
         'структуру запонянем новыми строками
         If FrmTunerUVED_ALL_173_19_1_SROK_DETAILS.saveFlag_Update_OK Then
