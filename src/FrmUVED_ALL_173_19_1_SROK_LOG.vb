@@ -413,9 +413,8 @@ Public Class FrmUVED_ALL_173_19_1_SROK_LOG
 
         If Check() Then
             FillGrid(True)
+            LastVariantFiltr()
         End If
-
-        LastVariantFiltr()
     End Sub
 
     Private Function Check() As Boolean
