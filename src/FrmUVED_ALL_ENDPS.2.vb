@@ -443,6 +443,7 @@ Partial Public Class FrmUVED_ALL_ENDPS
                 adapter.SelectCommand.Parameters.AddWithValue("@P_FILE_NAME", sFileName.Trim)
                 'p37
                 adapter.SelectCommand.CommandTimeout = gCommandTimeout
+                DsResult.Clear()
                 adapter.Fill(DsResult)
 
                 ' Потти(ПС_ID) правильно
