@@ -363,10 +363,11 @@ Partial Public Class FrmUVED_ALL_ENDPS
                     ' String.Replace is case-sensitive, so only an uppercase ".DOC" becomes
                     ' ".PDF". For example, "X.DOC" becomes "X.PDF", but "x.doc" is left unchanged.
                     strTEMP_1 = strTEMP_1.Replace(".DOC", ".PDF")
-                    ' A failed PDF export only shows a message. Processing goes on to logging, and
-                    ' the row can still count as a success.
+                    ' A failed PDF export shows a message and stops this row before it is logged.
                     If ExportWordDocToPDF(strWordFileTempNew, True, strTEMP_1) <> 0 Then
                         MsgBox("Ошибка при копировании из каталога временных файлов файла " & vbNewLine & strWordFileTempNew & vbNewLine & "в каталог для писем и уведомлений в файл " & vbNewLine & strTEMP_1, MsgBoxStyle.OkOnly Or MsgBoxStyle.Exclamation, "Сообщение об ошибке")
+                        MakeUVED_ALL_ENDPS_SELECTED = False
+                        Exit Function
                     End If
                 End If
             End If
@@ -396,8 +397,10 @@ Partial Public Class FrmUVED_ALL_ENDPS
         '-------------------------------------------
         Try
             ' A failed delete of the temp copy is ignored and does not turn the row into a
-            ' failure.
-            Kill(strWordFileTempNew)
+            ' failure. A DOC saved into the temp folder itself is the letter, so it stays.
+            If Not (chkboxToFile.Checked AndAlso rbtnDOC.Checked AndAlso strWordFileTempNew.Trim = strWordFileLetters.Trim) Then
+                Kill(strWordFileTempNew)
+            End If
         Catch ex As Exception
         End Try
         '-------------------------------------------
