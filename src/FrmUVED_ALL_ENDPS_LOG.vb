@@ -436,9 +436,8 @@ Public Class FrmUVED_ALL_ENDPS_LOG
     Private Sub BtnFilter_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnFilter.Click
         If Check() Then
             FillGrid(True)
+            LastVariantFiltr()
         End If
-
-        LastVariantFiltr()
     End Sub
 
     Private Function Check() As Boolean
