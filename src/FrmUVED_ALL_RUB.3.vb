@@ -344,14 +344,15 @@ Partial Public Class FrmUVED_ALL_RUB
                         ' example, "X.DOC" becomes "X.PDF", but a lower-case ".doc" is left
                         ' unchanged.
                         l_PDF_FILE = l_PDF_FILE.Replace(".DOC", ".PDF")
-                        ' A failed PDF export only shows a message. The row still goes on to
-                        ' logging and can count as a success.
+                        ' A failed PDF export shows a message and fails the row before it is logged.
                         If GALDELIX.ExportWordDocToPDF(sDstFileName, True, l_PDF_FILE) <> 0 Then
                             MsgBox("Ошибка при копировании из каталога временных файлов файла " & vbNewLine & _
                                   sDstFileName & vbNewLine & _
                                   "в каталог для писем и уведомлений в файл " & vbNewLine & _
                                   l_PDF_FILE, _
                                   MsgBoxStyle.Exclamation, "Сообщение об ошибке")
+                            x_Result = False
+                            Exit Function
                         End If
                     End If
                 End If
@@ -389,7 +390,9 @@ Partial Public Class FrmUVED_ALL_RUB
         ' 27.03.2020 - удалить файл в папке временных файлов, если он там есть
         Try
             ' The temp copy is removed only on the success path.
-            Kill(sDstFileName)
+            If Not (chkboxToFile.Checked AndAlso rbtnDOC.Checked AndAlso sDstFileName.Trim = sDestFileName.Trim) Then
+                Kill(sDstFileName)
+            End If
         Catch ex As Exception
         End Try
         x_Result = True

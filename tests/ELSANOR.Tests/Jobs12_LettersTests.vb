@@ -112,6 +112,8 @@ Public Class Jobs12_LettersTests
         Assert.Contains("|Дата платежа: 04.12.2026|Номер референса: REF-13|", Letter(Of FrmUVED_RUB)("ООО «Рубль» 2"))
         Assert.Single(Text.RegularExpressions.Regex.Matches(Letter(Of FrmUVED_ALL_RUB)("ООО «Рубль» 2"), "\|04\.12\.2026\|\|15\.01\.2027\|25\.12\.2026\|77\|"))
         Assert.Contains(MakeLetters(Of FrmUVED_ALL_RUB)("ООО «Рубль» 2", Sub(f) f.chkbBezKODOP.Checked = False).Texts, Function(x) x.Contains("Успешно сформировано уведомлений: 1 "))
+        ' Made into the temp folder itself (the letters folder chosen is the temp folder), the summary notice stays there.
+        Assert.Single(MakeLetters(Of FrmUVED_ALL_RUB)("ООО «Рубль» 2", Sub(f) AddHandler f.TxtFilePath.TextChanged, Sub() gPathTemp = f.TxtFilePath.Text).Letters)
         Assert.Empty(MakeLetters(Of FrmUVED_RUB)("ООО «Рубль» 2", Sub(f) f.chkMore6M.Checked = True).Letters)
         SetPrivateIni(gAppName, "FRMUVED_RUB_UVED_TYPE_U", "0", gBCCASSETFileName)
         Try
