@@ -262,7 +262,7 @@ Partial Public Class FrmUVED_ALL_RUB
     Private Sub TunerTemplate()
         Dim strFullFileNameTemplate As String = ""
 
-        Common.gPathTemplate = TxtTemplatePath.Text
+        Common.gPathTemplate = TxtTemplatePath.Text.Trim()
         ' A single trailing backslash is removed so that exactly one separator precedes the file
         ' name.
         If Common.gPathTemplate.Substring(Common.gPathTemplate.Length - 1, 1) = "\" Then Common.gPathTemplate = Common.gPathTemplate.Substring(0, Common.gPathTemplate.Length - 1)
