@@ -324,8 +324,10 @@ Public Class FrmUVED_ALL_RUB_LOG
     End Function
 
     Private Sub BtnFilter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnFilter.Click
-        If Check() Then FillGrid(True)
-        LastVariantFiltr()
+        If Check() Then
+            FillGrid(True)
+            LastVariantFiltr()
+        End If
     End Sub
 
     Private Function Check() As Boolean
