@@ -322,12 +322,14 @@ Partial Public Class FrmUVED_ALL_STAT
                         ' example, "D:\LET\A.DOC" becomes "D:\LET\A.PDF", but "a.doc" is left
                         ' unchanged.
                         strTmp = strTmp.Replace(".DOC", ".PDF")
-                        ' A failed PDF export only shows a message; the row still counts as made
-                        ' and can still be logged.
+                        ' A failed PDF export shows a message and the row is reported as not
+                        ' made, without being logged.
                         If ExportWordDocToPDF(strFileNameDoc, True, strTmp) <> 0 Then
+                            MakeUVED_STAT_SELECTED = False
                             MsgBox("Ошибка при копировании из каталога временных файлов файла " & vbNewLine & strFileNameDoc & vbNewLine &
                                     "в каталог для писем и уведомлений в файл " & vbNewLine & strTmp,
                                     MsgBoxStyle.Exclamation, "Сообщение об ошибке")
+                            Exit Function
                         End If
                     End If
                 End If 'If (chkboxToFile.Checked = True)
@@ -358,8 +360,10 @@ Partial Public Class FrmUVED_ALL_STAT
 
         Try
             ' The temp copy is deleted only on full success; every earlier exit leaves it in the
-            ' temp folder.
-            FileSystem.Kill(strFileNameDoc)
+            ' temp folder. A DOC saved into the temp folder itself is the notice, so it stays.
+            If Not (chkboxToFile.Checked AndAlso rbtnDOC.Checked AndAlso strFileNameDoc.Trim = strFileNameLetter.Trim) Then
+                FileSystem.Kill(strFileNameDoc)
+            End If
         Catch ex As Exception
 
         End Try
