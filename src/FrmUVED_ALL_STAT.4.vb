@@ -262,7 +262,7 @@ Partial Public Class FrmUVED_ALL_STAT
     Private Sub TunerTemplate()
         Dim strPath As String = ""
 
-        Common.gPathTemplate = TxtTemplatePath.Text
+        Common.gPathTemplate = TxtTemplatePath.Text.Trim
 
         If Common.gPathTemplate.Substring(Common.gPathTemplate.Length - 1, 1) = "\" Then
             Common.gPathTemplate = Common.gPathTemplate.Substring(0, Common.gPathTemplate.Length - 1)
@@ -440,6 +440,7 @@ Partial Public Class FrmUVED_ALL_STAT
         Dim frmTuner As New FrmTunerUVED_ALL_STAT
         FrmTunerUVED_ALL_STAT.saveFlag_Update_OK = False
         frmTuner.ShowDialog()
+        frmTuner.Dispose()
         If FrmTunerUVED_ALL_STAT.saveFlag_Update_OK = True Then
             ReadTunerFileName()
         End If
