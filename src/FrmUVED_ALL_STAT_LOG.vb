@@ -119,6 +119,7 @@ Public Class FrmUVED_ALL_STAT_LOG
                 Exit Sub
             Else
                 GridDoc.UpdateDataSource(myResult.DT)
+                LastVariantFiltr()
             End If
             '
             Items_Count = GridDoc.RowCount
@@ -340,7 +341,6 @@ Public Class FrmUVED_ALL_STAT_LOG
         If Check() Then
             FillGrid(True)
         End If
-        LastVariantFiltr()
     End Sub
     '
     Private Function Check() As Boolean
@@ -461,9 +461,6 @@ Public Class FrmUVED_ALL_STAT_LOG
         cmbTypeDoing.SelectedIndex = 0
         '
         FillGrid(True)
-        ' The snapshot is taken after the refill, so the cleared conditions become the ones the
-        ' delete buttons check.
-        LastVariantFiltr()
     End Sub
     Private Sub btnMonth_DATE_MAKE_C_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMonth_DATE_MAKE_C.Click
         Dim Frm As FrmMonth
