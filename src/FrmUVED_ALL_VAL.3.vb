@@ -218,15 +218,18 @@ Partial Public Class FrmUVED_ALL_VAL
                     ' String.Replace is case-sensitive and replaces every ".DOC" in the path, not
                     ' only the extension.
                     strFilePathNameExport = strFilePathNameExport.Replace(".DOC", ".PDF")
-                    ' A failed PDF export only shows a message. The notice still counts as made
-                    ' and is still logged.
+                    ' A failed PDF export shows a message and fails the row before any log entry
+                    ' is written.
                     If ExportWordDocToPDF(strTempFilePathName, True, strFilePathNameExport) <> 0 Then
+                        MakeUVED_VAL_SELECTED = False
+                        Beep()
                         MsgBox( _
                                 "Ошибка при копировании из каталога временных файлов файла " + vbCrLf + _
                                 strTempFilePathName + vbCrLf + _
                                 "в каталог для писем и уведомлений в файл " + vbCrLf + _
                                 strFilePathNameExport, MsgBoxStyle.Exclamation, "Сообщение об ошибке")
 
+                        Exit Function
                     End If
                 End If
 
@@ -258,9 +261,11 @@ Partial Public Class FrmUVED_ALL_VAL
         End If
 
         ' The temp copy is removed only on this success path; it is no longer needed once printed,
-        ' saved and logged.
+        ' saved and logged. A DOC saved into the temp folder itself is the notice, so it stays.
         Try
-            Kill(strTempFilePathName)
+            If Not (chkboxToFile.Checked AndAlso rbtnDOC.Checked AndAlso strTempFilePathName.Trim = strFilePathName.Trim) Then
+                Kill(strTempFilePathName)
+            End If
         Catch ex As Exception
         End Try
 
