@@ -347,6 +347,7 @@ Partial Public Class FrmUVED_ENDPS
                                "в каталог для писем и уведомлений в файл " & Chr(13) & Chr(10) & _
                                strFullFileNameLettersPDF _
                                , MsgBoxStyle.Exclamation, "Сообщение об ошибке")
+                        MakeUVED_ENDPS_SELECTED = False : Exit Function
                     End If
                 End If
             End If
@@ -377,7 +378,8 @@ Partial Public Class FrmUVED_ENDPS
             ' The temp copy is removed only after every step succeeded. Any earlier exit leaves
             ' the filled file in the temp folder, and the next run for the same row deletes it
             ' first.
-            Kill(strFullFileNameTemp)
+            ' A DOC letter written straight into the temp folder is that file, so it is kept.
+            If rbtnDOC.Checked = False OrElse strFullFileNameTemp.Trim <> strFullFileNameLetters.Trim Then Kill(strFullFileNameTemp)
         Catch ex As Exception
         End Try
 
