@@ -222,7 +222,7 @@ Partial Public Class FrmUVED_ENDPS
         Dim strFullFileNameTemp As String = ""
         Dim strFullFileNameLetters As String = ""
 
-        gPathTemplate = TxtTemplatePath.Text
+        gPathTemplate = TxtTemplatePath.Text.Trim
         ' A trailing backslash is dropped so that joining with "\" gives exactly one separator,
         ' for example "C:\T\" becomes "C:\T".
         If gPathTemplate.Substring(gPathTemplate.Length - 1, 1) = "\" Then gPathTemplate = gPathTemplate.Substring(0, gPathTemplate.Length - 1)
@@ -417,7 +417,7 @@ Partial Public Class FrmUVED_ENDPS
             BtnFolderTemplateBrowser.Focus() : Exit Sub
         End If
 
-        gPathTemplate = TxtTemplatePath.Text
+        gPathTemplate = TxtTemplatePath.Text.Trim
         If gPathTemplate.Substring(gPathTemplate.Length - 1, 1) = "\" Then gPathTemplate = gPathTemplate.Substring(0, gPathTemplate.Length - 1)
 
         strPathFileTemplate = gPathTemplate & "\" & "TEMPLATE_UVED_ENDPS_181I.DOC"

@@ -26,7 +26,7 @@ Partial Public Class FrmUVED_ENDPS
 
         Dim strTemplatePath As String = ""
 
-        gPathTemplate = TxtTemplatePath.Text
+        gPathTemplate = TxtTemplatePath.Text.Trim
 
         ' Needs a non-empty path. The template buttons are enabled only after
         ' TxtTemplatePath_TextChanged has found an existing directory.
@@ -288,12 +288,14 @@ EndOfCode:
 
     Private Sub TxtTemplatePath_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtTemplatePath.TextChanged
 
-        ' This runs on every keystroke. The buttons stay disabled and gPathTemplate stays empty
-        ' until the text names an existing directory that was saved without error.
+        ' The buttons stay disabled and gPathTemplate stays empty until the text names an
+        ' existing directory that was saved without error.
         btnTunerTemplate.Enabled = False
         btnRestoreTemplate.Enabled = False
 
         gPathTemplate = ""
+        ' While the box has focus the text may be a partial path, so the check waits for Validated.
+        If sender IsNot Nothing AndAlso TxtTemplatePath.Focused Then Exit Sub
         If TxtTemplatePath.Text.Trim.Length > 0 Then
             If IO.Directory.Exists(TxtTemplatePath.Text.Trim) Then
                 Dim mess As String = "Ошибка записи информации в файл " & Chr(13) & Chr(10) _
@@ -339,6 +341,10 @@ EndOfCode:
             End If
         End If
 
+    End Sub
+
+    Private Sub TxtTemplatePath_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtTemplatePath.Validated
+        TxtTemplatePath_TextChanged(Nothing, EventArgs.Empty)
     End Sub
 
     Private Sub TxtFilePath_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtFilePath.TextChanged
