@@ -67,6 +67,8 @@ Public Class FrmUVED_ENDPS_LOG
         LbCount.Text = ""
         LbNAMER.Text = ""
         Items_Count = 0
+        Me.BtnDel.Enabled = False
+        Me.BtnDelAll.Enabled = False
 
         Cursor.Current = Cursors.WaitCursor
 
@@ -399,9 +401,8 @@ Public Class FrmUVED_ENDPS_LOG
     Private Sub BtnFilter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnFilter.Click
         If Check() Then
             FillGrid(True)
+            LastVariantFiltr()
         End If
-
-        LastVariantFiltr()
     End Sub
 
     Private Function Check() As Boolean
@@ -515,9 +516,11 @@ Public Class FrmUVED_ENDPS_LOG
             Me.cmbUSER.SelectedIndex = 0
         End If
 
-        cmbTypeDoing.SelectedIndex = 0
+        If cmbTypeDoing.Items.Count > 0 Then
+            cmbTypeDoing.SelectedIndex = 0
+        End If
         ' The grid is loaded first and then the cleared filter is remembered, so deletion is
-        ' allowed right away.
+        ' allowed right away when the load succeeds.
         FillGrid(True)
         LastVariantFiltr()
     End Sub
