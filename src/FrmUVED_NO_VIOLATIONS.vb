@@ -808,12 +808,12 @@ Public Class FrmUVED_NO_VIOLATIONS
                     ' path, not only the extension; e.g. "C:\OUT\X.DOC" becomes "C:\OUT\X.PDF".
                     PDF_FULL_FILE_NAME = PDF_FULL_FILE_NAME.Replace(".DOC", ".PDF")
 
-                    ' A failed PDF export only shows a message. The row is not failed, and the
-                    ' journal step below still runs.
+                    ' A failed PDF export shows a message and fails the row before the journal step.
                     If GALDELIX.ExportWordDocToPDF(strTmpFileName_FULL, True, PDF_FULL_FILE_NAME) <> 0 Then
                         MsgBox("Ошибка при копировании из каталога временных файлов файла " & vbNewLine &
                                    strTmpFileName_FULL & vbNewLine &
                                    "в каталог для писем и уведомлений в файл " & vbNewLine & PDF_FULL_FILE_NAME, MsgBoxStyle.Exclamation, "Сообщение об ошибке")
+                        Return False
                     End If
                 End If
             End If
@@ -846,7 +846,8 @@ Public Class FrmUVED_NO_VIOLATIONS
         Try
             ' This is reached only when every required step succeeded; each early return leaves
             ' the temporary file in place.
-            Kill(strTmpFileName_FULL)
+            ' A DOC letter written straight into the temp folder is that file, so it is kept.
+            If rbtnDOC.Checked = False OrElse strTmpFileName_FULL.Trim <> strLetterFileName_FULL.Trim Then Kill(strTmpFileName_FULL)
         Catch ex2 As System.Exception
         End Try
         Return True
@@ -1270,6 +1271,7 @@ Public Class FrmUVED_NO_VIOLATIONS
         ' dialog so a stale True does not trigger a reread.
         FrmTunerUVED_NO_VIOLATIONS.saveFlag_Update_OK = False
         FormTunerUVED_NO_VIOLATIONS.ShowDialog()
+        FormTunerUVED_NO_VIOLATIONS.Dispose()
         If FrmTunerUVED_NO_VIOLATIONS.saveFlag_Update_OK Then
             ReadTunerFileName()
         End If
@@ -1285,6 +1287,8 @@ Public Class FrmUVED_NO_VIOLATIONS
         btnRestoreTemplate.Enabled = False
 
         gPathTemplate = ""
+        ' While the box has focus the text may be a partial path, so the check waits for Validated.
+        If sender IsNot Nothing AndAlso TxtTemplatePath.Focused Then Exit Sub
         If TxtTemplatePath.Text.Trim.Length > 0 Then
             If System.IO.Directory.Exists(TxtTemplatePath.Text.Trim) Then
                 strMsgError = "Ошибка записи информации в файл " & vbNewLine & _
@@ -1317,6 +1321,9 @@ Public Class FrmUVED_NO_VIOLATIONS
             End If
         End If
     End Sub
+    Private Sub TxtTemplatePath_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtTemplatePath.Validated
+        TxtTemplatePath_TextChanged(Nothing, EventArgs.Empty)
+    End Sub
     ''' <summary>
     ''' The output folder follows the same rule: gPathLetters is set and saved only for an existing
     ''' folder, and otherwise stays empty.
@@ -1347,6 +1354,7 @@ Public Class FrmUVED_NO_VIOLATIONS
         ' Обновление на форме информации
         btnSelect_Click(sender, EventArgs.Empty)
         '------------------------------------------------------------------------------------
+        FormUVED_NO_VIOLATIONS_LOG.Dispose()
         FormUVED_NO_VIOLATIONS_LOG = Nothing
     End Sub
     Private Sub FrmUVED_NO_VIOLATIONS_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
@@ -1644,6 +1652,7 @@ Public Class FrmUVED_NO_VIOLATIONS
 
             .ShowDialog()
         End With
+        Form.Dispose()
         ReadFromIniRekvResident()
     End Sub
     Private Sub btnMonth_DATE_MAKE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMonth_DATE_MAKE.Click
@@ -1655,6 +1664,7 @@ Public Class FrmUVED_NO_VIOLATIONS
         FormMonth.ShowDialog()
         ' An empty sDate keeps the current date text.
         TxtDATE_MAKE.Text = IIf(FormMonth.sDate.Trim.Length > 0, FormMonth.sDate.Trim, TxtDATE_MAKE.Text)
+        FormMonth.Dispose()
     End Sub
     Private Sub chkboxToFile_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkboxToFile.CheckedChanged
         ' The DOC/PDF choice only matters when files are written.
