@@ -11,6 +11,7 @@ Public Class FrmUVED_NO_VIOLATIONS_LOG
     ''' Items_Count holds the row count from the last successful fill and drives the position label.
     ''' </summary>
     Dim Items_Count As Integer = 0
+    Dim bFillOk As Boolean = False
     Dim sRESIDENT_ID As String = ""
     Dim sDATE_MAKE_C As String = ""
     Dim sDATE_MAKE_PO As String = ""
@@ -75,6 +76,7 @@ Public Class FrmUVED_NO_VIOLATIONS_LOG
         LbCount.Text = ""
         LbNAMER.Text = ""
         Items_Count = 0
+        bFillOk = False
         Cursor.Current = Cursors.WaitCursor
 
         Dim lRESIDENT_ID As Integer = 0
@@ -120,6 +122,7 @@ Public Class FrmUVED_NO_VIOLATIONS_LOG
 
                 If query.Status = 0 Then
                     GridDoc.UpdateDataSource(query.DT)
+                    bFillOk = True
                     Items_Count = GridDoc.RowCount
                     ' The label shows "current / total", for example "3 / 10" on the third of ten
                     ' rows, or "0 / 0" when nothing was found.
@@ -380,9 +383,8 @@ Public Class FrmUVED_NO_VIOLATIONS_LOG
     Private Sub BtnFilter_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnFilter.Click
         If Check() Then
             FillGrid(True)
+            If bFillOk Then Call LastVariantFiltr()
         End If
-
-        Call LastVariantFiltr()
     End Sub
 
     Private Function Check() As Boolean
@@ -493,12 +495,12 @@ Public Class FrmUVED_NO_VIOLATIONS_LOG
         tbDATE_MAKE_C.Text = ""
         tbDATE_MAKE_PO.Text = ""
         If cmbUSER.Items.Count > 0 Then cmbUSER.SelectedIndex = 0
-        cmbTypeDoing.SelectedIndex = 0
+        If cmbTypeDoing.Items.Count > 0 Then cmbTypeDoing.SelectedIndex = 0
 
         ' Passing True means an empty result shows the "nothing found" message. The applied filter
-        ' is then remembered.
+        ' is then remembered if the grid shows it.
         FillGrid(True)
-        Call LastVariantFiltr()
+        If bFillOk Then Call LastVariantFiltr()
     End Sub
 
     Private Sub btnMonth_DATE_MAKE_C_Click(sender As Object, e As EventArgs) Handles btnMonth_DATE_MAKE_C.Click
