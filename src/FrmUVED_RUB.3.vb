@@ -209,8 +209,7 @@ Partial Public Class FrmUVED_RUB
                         End Try
                     End If
                 End If
-                ' A failed PDF export only shows a message. The row is not failed, and logging
-                ' still runs.
+                ' A failed PDF export shows a message and fails the row before logging.
                 If rbtnPDF.Checked = True Then
                     Dim strFileNamePDF As String
                     strFileNamePDF = strFileNameDestinationCustom.Trim
@@ -220,6 +219,8 @@ Partial Public Class FrmUVED_RUB
                     If ExportWordDocToPDF(strFileNameDestination, True, strFileNamePDF) <> 0 Then
                         MsgBox("Ошибка при копировании из каталога временных файлов файла " + vbNewLine + strFileNameDestination + vbNewLine + _
                                "в каталог для писем и уведомлений в файл " + vbNewLine + strFileNamePDF, MsgBoxStyle.Exclamation, "Сообщение об ошибке")
+                        MakeUVED_RUB_SELECTED = False
+                        Exit Function
                     End If
                 End If
             End If
@@ -243,7 +244,9 @@ Partial Public Class FrmUVED_RUB
         End If
 
         'удаляем из темп каталога
-        Try : Kill(strFileNameDestination) : Catch ex As Exception : End Try
+        If rbtnDOC.Checked = False OrElse strFileNameDestination.Trim <> strFileNameDestinationCustom.Trim Then
+            Try : Kill(strFileNameDestination) : Catch ex As Exception : End Try
+        End If
 
         MakeUVED_RUB_SELECTED = True
 

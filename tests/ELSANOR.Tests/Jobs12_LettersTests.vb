@@ -105,11 +105,13 @@ Public Class Jobs12_LettersTests
     ' a UK of code '00000' (the default filters; one letter, one row, not those in USD, on a UK, of another code): the 15th of the
     ' next month (the summary's D_CHECK) 15.01.2027 and its date + 15 working days (ADD_WORK_DAYS) 25.12.2026. None of 6 000 000
     ' roubles or more; none with «Юридическое лицо» unticked in «Настройка» (FrmUVED_TunerRekvResident's setting). Of any code,
-    ' the summary lists the client once: one notice of its two payments in roubles without a UK.
+    ' the summary lists the client once: one notice of its two payments in roubles without a UK. Made into the temp folder
+    ' itself, the single notice is kept.
     <Fact>
     Public Sub RoublesNotices_MakeTheChosenClientsNotice()
         ClientsWithPayments("ООО «Рубль»", "643")
         Assert.Contains("|Дата платежа: 04.12.2026|Номер референса: REF-13|", Letter(Of FrmUVED_RUB)("ООО «Рубль» 2"))
+        Assert.Single(MakeLetters(Of FrmUVED_RUB)("ООО «Рубль» 2", Sub(f) gPathTemp = Path.GetDirectoryName(gPathTemp)).Letters)
         Assert.Single(Text.RegularExpressions.Regex.Matches(Letter(Of FrmUVED_ALL_RUB)("ООО «Рубль» 2"), "\|04\.12\.2026\|\|15\.01\.2027\|25\.12\.2026\|77\|"))
         Assert.Contains(MakeLetters(Of FrmUVED_ALL_RUB)("ООО «Рубль» 2", Sub(f) f.chkbBezKODOP.Checked = False).Texts, Function(x) x.Contains("Успешно сформировано уведомлений: 1 "))
         ' Made into the temp folder itself (the letters folder chosen is the temp folder), the summary notice stays there.
