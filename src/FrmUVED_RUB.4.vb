@@ -71,8 +71,10 @@ Partial Public Class FrmUVED_RUB
         ' Cleared first so that any exit below (missing folder, ini or copy failure) leaves
         ' gPathTemplate empty and both buttons disabled.
         gPathTemplate = ""
+        ' While the box has focus the text may be a partial path, so the check waits for Validated.
+        If sender IsNot Nothing AndAlso TxtTemplatePath.Focused Then Exit Sub
         If TxtTemplatePath.Text.Trim.Length > 0 Then
-            ' This runs on every change of the text, so each typed prefix that is an existing
+            ' This runs when the text is set in code or the box is validated, and an existing
             ' folder is written to the ini file.
             If IO.Directory.Exists(TxtTemplatePath.Text.Trim) = True Then
                 ' производим запись в ini-файл
@@ -102,6 +104,10 @@ Partial Public Class FrmUVED_RUB
                 btnRestoreTemplate.Enabled = True
             End If
         End If
+    End Sub
+
+    Private Sub TxtTemplatePath_Validated(sender As Object, e As EventArgs) Handles TxtTemplatePath.Validated
+        TxtTemplatePath_TextChanged(Nothing, EventArgs.Empty)
     End Sub
 
     Private Sub TxtFilePath_TextChanged(sender As Object, e As EventArgs) Handles TxtFilePath.TextChanged
