@@ -212,9 +212,6 @@ Partial Public Class FrmUVED_SALDO
                 If gPathLetters.Substring(gPathLetters.Length - 1, 1) = "\" Then gPathLetters = gPathLetters.Substring(0, gPathLetters.Length - 1)
                 strFilePathLetters = gPathLetters & "\" & strFileName
 
-                '*** это для журнала (прорисовка в окне контента)
-                If strFileNameFull.Trim.Length > 250 Then strFileNameFull = strFileNameFull.Substring(0, 250)
-
                 ' The copy runs only for DOC output and only when the target differs from the temp
                 ' file.
                 If strFileNameFull.Trim <> strFilePathLetters.Trim And Me.rbtnDOC.Checked = True Then
@@ -241,10 +238,12 @@ Partial Public Class FrmUVED_SALDO
                     ' "C:\Letters\A.DOC" becomes "C:\Letters\A.PDF". A lower-case ".doc" is left
                     ' unchanged.
                     strPDFFileNameFull = strPDFFileNameFull.Replace(".DOC", ".PDF")
-                    ' A failed export only shows a message. The letter still counts as a success
-                    ' and is still logged.
+                    ' A failed export shows a message. The letter then counts as failed and is not
+                    ' logged.
                     If ExportWordDocToPDF(strFileNameFull, True, strPDFFileNameFull) <> 0 Then
                         MsgBox("Ошибка при копировании из каталога временных файлов файла " & vbCrLf & strFileNameFull & vbCrLf & "в каталог для писем и уведомлений в файл " & vbCrLf & strPDFFileNameFull, MsgBoxStyle.Exclamation, "Сообщение об ошибке")
+                        bResult = False
+                        Return bResult
                     End If
                 End If
 
@@ -274,7 +273,8 @@ Partial Public Class FrmUVED_SALDO
         '*** удаляем временный файл из каталога для временных файлов
         Try
             ' Reached only on success. Every failure path returns earlier and keeps the temp file.
-            Kill(strFileNameFull)
+            ' A DOC letter written straight into the temp folder is that file, so it is kept.
+            If Me.rbtnDOC.Checked = False OrElse strFileNameFull.Trim <> strFilePathLetters.Trim Then Kill(strFileNameFull)
         Catch ex As Exception
 
         End Try
