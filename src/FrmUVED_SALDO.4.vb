@@ -397,8 +397,10 @@ Partial Public Class FrmUVED_SALDO
         ' them off.
         gPathTemplate = ""
 
-        ' TextChanged fires on every edit. Whenever the text names an existing folder, that path
-        ' is saved to settings and seeded with the template.
+        ' While the user is typing in the box, nothing more is done until the box is left.
+        ' Otherwise, when the text names an existing folder, that path is saved to settings and
+        ' seeded with the template.
+        If sender Is TxtTemplatePath AndAlso TxtTemplatePath.Focused Then Exit Sub
         If TxtTemplatePath.Text.Trim.Length > 0 AndAlso Directory.Exists(TxtTemplatePath.Text.Trim) Then
 
             strErr = "Ошибка записи информации в файл " & vbNewLine & gBCCASSETFileName
@@ -432,6 +434,11 @@ Partial Public Class FrmUVED_SALDO
             btnRestoreTemplate.Enabled = True
 
         End If
+    End Sub
+
+    Private Sub TxtTemplatePath_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) _
+            Handles TxtTemplatePath.Leave
+        TxtTemplatePath_TextChanged(Me, EventArgs.Empty)
     End Sub
 
     Private Sub TxtFilePath_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) _
