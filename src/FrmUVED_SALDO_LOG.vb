@@ -66,6 +66,8 @@ Public Class FrmUVED_SALDO_LOG
         ' The counters are cleared first, so if the read fails they stay empty instead of showing
         ' the old rows.
         Items_Count = 0
+        BtnDel.Enabled = False
+        BtnDelAll.Enabled = False
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
         '-----------------------------------------------------------------------------------------------------------------------------------------------------
         Dim lRESIDENT_ID As Integer = 0
@@ -393,8 +395,8 @@ Public Class FrmUVED_SALDO_LOG
         '---------------------------------------------------------------
         If Check() Then
             Call FillGrid(True)
+            Call LastVariantFiltr()
         End If
-        Call LastVariantFiltr()
         '---------------------------------------------------------------
     End Sub
 
@@ -553,7 +555,7 @@ Public Class FrmUVED_SALDO_LOG
         tbDATE_make_PO.Text = ""
         If cmbUSER.Items.Count > 0 Then cmbUSER.SelectedIndex = 0
         '-----------------
-        cmbTypeDoing.SelectedIndex = 0
+        If cmbTypeDoing.Items.Count > 0 Then cmbTypeDoing.SelectedIndex = 0
         '-----------------------------------------------------------------------------------------------------------------------------------------------------
         Call FillGrid(True)
         '-----------------
