@@ -102,6 +102,9 @@ Partial Public Class FrmUVED_VAL
 
         gPathTemplate = ""
 
+        ' Typed text is applied when the box is left (see TxtTemplatePath_Validated).
+        If Me.TxtTemplatePath.Modified Then Exit Sub
+
         If Me.TxtTemplatePath.Text.Trim.Length > 0 Then
             If System.IO.Directory.Exists(Me.TxtTemplatePath.Text.Trim) Then
 
@@ -142,6 +145,13 @@ Partial Public Class FrmUVED_VAL
             End If
         End If
 
+    End Sub
+
+    Private Sub TxtTemplatePath_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtTemplatePath.Validated
+        If Me.TxtTemplatePath.Modified Then
+            Me.TxtTemplatePath.Modified = False
+            TxtTemplatePath_TextChanged(sender, e)
+        End If
     End Sub
 
     Private Sub TxtFilePath_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtFilePath.TextChanged
