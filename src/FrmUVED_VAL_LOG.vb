@@ -122,6 +122,7 @@ Public Class FrmUVED_VAL_LOG
                 Exit Sub
             Else
                 GridDoc.UpdateDataSource(res.DT)
+                LastVariantFiltr()
                 Items_Count = GridDoc.RowCount
                 ' Position counter in the form "current / total". For example, the third of 12
                 ' rows shows "3 / 12", and an empty result shows "0 / 0".
@@ -389,7 +390,6 @@ Public Class FrmUVED_VAL_LOG
         If Check() Then
             FillGrid(True)
         End If
-        LastVariantFiltr()
 
     End Sub
     Private Function Check() As Boolean
@@ -504,11 +504,13 @@ Public Class FrmUVED_VAL_LOG
         If cmbUSER.Items.Count > 0 Then
             cmbUSER.SelectedIndex = 0
         End If
-        cmbTypeDoing.SelectedIndex = 0
+        If cmbTypeDoing.Items.Count > 0 Then
+            cmbTypeDoing.SelectedIndex = 0
+        End If
 
-        ' The snapshot is taken after the reset, so deleting right after clearing is allowed.
+        ' FillGrid takes the snapshot when the reload succeeds, so deleting right after clearing
+        ' is allowed.
         FillGrid(True)
-        LastVariantFiltr()
     End Sub
 
     Private Sub btnMonth_DATE_MAKE_C_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMonth_DATE_MAKE_C.Click
