@@ -116,15 +116,14 @@ Partial Public Class FrmUVED_VIOLATIONS
         cmbMonth.Items.Add("Октябрь")
         cmbMonth.Items.Add("Ноябрь")
         cmbMonth.Items.Add("Декабрь")
-        ' Month and year come from the system clock, while the decade rollback below uses
-        ' gBaseDate.Day. The two can disagree when the base date is not today.
-        cmbMonth.SelectedIndex = Now.Month - 1
+        ' Month and year come from gBaseDate, the same date the decade rollback below uses.
+        cmbMonth.SelectedIndex = gBaseDate.Month - 1
 
         'Call Год
         Dim I As Integer = 0
         cmbYear.Items.Clear()
-        ' Years run from 2007 to the current year, and the last one is selected.
-        For I = 2007 To Now.Year
+        ' Years run from 2007 to the base date year, and the last one is selected.
+        For I = 2007 To gBaseDate.Year
             cmbYear.Items.Add(CStr(I))
         Next
         cmbYear.SelectedIndex = cmbYear.Items.Count - 1
