@@ -123,6 +123,7 @@ Public Class FrmUVED_VIOLATIONS_LOG
                 BCCAS.Message.Error("Произошла ошибка при считывании информации из базы данных.", qi.Error, Me.Text)
             Else
                 GridDoc.UpdateDataSource(qi.DT)
+                LastVariantFiltr()
                 Items_Count = GridDoc.RowCount
                 ' The label shows "current / total", e.g. "3 / 12" on the third of twelve rows,
                 ' and "0 / 0" when nothing matched.
@@ -403,7 +404,6 @@ Public Class FrmUVED_VIOLATIONS_LOG
         If Check() Then
             FillGrid(True)
         End If
-        LastVariantFiltr()
     End Sub
 
 
@@ -541,9 +541,8 @@ Public Class FrmUVED_VIOLATIONS_LOG
         tbDATE_MAKE_C.Text = ""
         tbDATE_MAKE_PO.Text = ""
         If cmbUSER.Items.Count > 0 Then cmbUSER.SelectedIndex = 0
-        cmbTypeDoing.SelectedIndex = 0
+        If cmbTypeDoing.Items.Count > 0 Then cmbTypeDoing.SelectedIndex = 0
         FillGrid(True)
-        LastVariantFiltr()
     End Sub
 
 #End Region
