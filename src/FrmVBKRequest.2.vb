@@ -93,7 +93,7 @@ Partial Public Class FrmVBKRequest
         If Current.Bank.REGNB = "2209/0042" Then
             tbEMail.Text = "controls@bank.example"
         End If
-        Me.tbN_UK.Focus()
+        Me.ActiveControl = Me.tbN_UK
     End Sub
 
 End Class
