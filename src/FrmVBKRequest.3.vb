@@ -77,7 +77,7 @@ Partial Public Class FrmVBKRequest
         Throw New Exception("Укажите ОГРН Резидента.")
       End If
       ' A value whose third character is "/" is exempt from the 13-or-15 length rule.
-      If tbOGRN.Text.Trim.Length >= 3 AndAlso tbOGRN.Text.Trim.Substring(2, 1) <> "/" AndAlso _
+      If (tbOGRN.Text.Trim.Length < 3 OrElse tbOGRN.Text.Trim.Substring(2, 1) <> "/") AndAlso _
          tbOGRN.Text.Trim.Length <> 13 AndAlso tbOGRN.Text.Trim.Length <> 15 Then
         Throw New Exception("ОГРН Резидента указан не полностью." & vbNewLine & "ОГРН Резидента должен состоять из 13 или 15 символов.")
       End If
@@ -115,7 +115,7 @@ Partial Public Class FrmVBKRequest
       If tbOGRN1.Text.Trim.Length = 0 Then
         Throw New Exception("Укажите ОГРН Резидента.")
       End If
-      If tbOGRN1.Text.Trim.Length >= 3 AndAlso tbOGRN1.Text.Trim.Substring(2, 1) <> "/" AndAlso _
+      If (tbOGRN1.Text.Trim.Length < 3 OrElse tbOGRN1.Text.Trim.Substring(2, 1) <> "/") AndAlso _
          tbOGRN1.Text.Trim.Length <> 13 AndAlso tbOGRN1.Text.Trim.Length <> 15 Then
         Throw New Exception("ОГРН Резидента указан не полностью." & vbNewLine & "ОГРН Резидента должен состоять из 13 или 15 символов.")
       End If
@@ -209,7 +209,7 @@ Partial Public Class FrmVBKRequest
       controlProblem = tbREGNB1
       Dim UKregnB As String
       UKregnB = tbREGNB1.Text.Trim & "/" & tbREGNB2.Text.Trim
-      If UKregnB = "" Then
+      If UKregnB = "/" Then
         Throw New Exception("Отсутствует регистрационный номер банка.")
       Else
         ' Accepts four digits, "/", four digits, or "0000/GU" followed by two digits; for example,
@@ -273,7 +273,7 @@ Partial Public Class FrmVBKRequest
         If tbOGRN2.Text.Trim.Length = 0 Then
           Throw New Exception("Укажите ОГРН Резидента.")
         End If
-        If tbOGRN2.Text.Trim.Length >= 3 AndAlso tbOGRN2.Text.Trim.Substring(2, 1) <> "/" AndAlso _
+        If (tbOGRN2.Text.Trim.Length < 3 OrElse tbOGRN2.Text.Trim.Substring(2, 1) <> "/") AndAlso _
            tbOGRN2.Text.Trim.Length <> 13 AndAlso tbOGRN2.Text.Trim.Length <> 15 Then
           Throw New Exception("ОГРН Резидента указан не полностью." & vbNewLine & "ОГРН Резидента должен состоять из 13 или 15 символов.")
         End If

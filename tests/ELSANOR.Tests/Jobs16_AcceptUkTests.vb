@@ -231,6 +231,12 @@ Public Class Jobs16_AcceptUkTests
                         f.cmbFIOUpolnomB.Text = "Иванова А. А."
                         f.tbTelefon.Text = "495 000-00-00"
                         f.tbEMail.Text = "vk@bank.example"
+                        ' A two-character OGRN is incomplete: no request is made.
+                        Dim ogrn = f.tbOGRN1.Text
+                        f.tbOGRN1.Text = "10"
+                        Run(f, "btnMakeRequest_Click")
+                        Assert.Contains(answers.Texts, Function(t) t.Contains("ОГРН Резидента указан не полностью"))
+                        f.tbOGRN1.Text = ogrn
                         Run(f, "btnMakeRequest_Click")
                         Run(f, "btnMakeArch_Click")
                     End Sub)
