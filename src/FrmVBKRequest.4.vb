@@ -235,6 +235,7 @@ Partial Public Class FrmVBKRequest
     Private Sub btnMakeArch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMakeArch.Click
         Dim frmArc As New FrmVBKRequestArch
         frmArc.ShowDialog()
+        frmArc.Dispose()
     End Sub
 
 #Region " Заполнение полей данными из xml-файла "
@@ -286,6 +287,7 @@ Partial Public Class FrmVBKRequest
     End Sub
 
     Private Sub btnFindResident_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindResident.Click
+        If cmbResidents.DataSource Is Nothing Then Exit Sub
         ' The search may change aCmbRESIDENT_ID, so it is saved here and put back afterwards.
         Dim SaveaCmbRESIDENT_ID As Integer() = aCmbRESIDENT_ID
 
