@@ -113,9 +113,8 @@ Public Class FrmVBKRequestArch
 
         Dim FilesVBK As New List(Of FileInfo)
 
-        ' An empty path leaves the list empty and clears the grid. A non-empty path must exist, or
-        ' GetFiles throws.
-        If VBK_Path.Length > 0 Then
+        ' An empty or missing path leaves the list empty and clears the grid.
+        If VBK_Path.Length > 0 AndAlso Directory.Exists(VBK_Path) Then
             Dim DirInfo As New DirectoryInfo(VBK_Path)
 
             Dim FilesInFolder As FileInfo() = DirInfo.GetFiles("UKVBK*.xml")
@@ -127,7 +126,8 @@ Public Class FrmVBKRequestArch
             FilesVBK = (From F As FileInfo In FilesInFolder
                         Where F.Name.Length = 48 _
                         AndAlso F.Name.Substring(28, 9).Replace("_", "/") = BCCAS.Current.Bank.REGNB _
-                        AndAlso F.Name.ToLower().EndsWith(".xml")
+                        AndAlso F.Name.ToLower().EndsWith(".xml") _
+                        AndAlso F.Name.Substring(38, 6).All(Function(c) Char.IsDigit(c))
                         ).ToList()
         End If
 
@@ -136,8 +136,7 @@ Public Class FrmVBKRequestArch
         For Each ItemFileVBK As FileInfo In FilesVBK
             ' The column layout relies on the 48-character name. Characters 5 to 26 give N_PS,
             ' with "_" turned into "/". Characters 38 to 43 give yyMMdd, and "20" is prefixed to
-            ' the year. The filter checks only length and bank number, so these date positions
-            ' must hold digits or CInt throws.
+            ' the year. The filter keeps only names whose date positions hold digits.
             DT_Files.Rows.Add(ItemFileVBK.Name, _
                               ItemFileVBK.Name.Substring(5, 22).Replace("_", "/"), _
                               ItemFileVBK.Length, _
@@ -339,7 +338,7 @@ Public Class FrmVBKRequestArch
 
         ' сформирован выходной ARJ-файл запросов ВБК, сохраним информацию о нём в базе данных
 
-        SaveDetailsARJ(nameFileARJ)
+        If Not SaveDetailsARJ(nameFileARJ) Then Return False
 
         Return True
     End Function
@@ -398,8 +397,11 @@ Public Class FrmVBKRequestArch
             .Add("@ARJ_ID", SqlDbType.Int).Direction = ParameterDirection.Output
         End With
         Dim ex As BCCAS.Security.ExecuteInfo = BCCAS.Security.Sql.ExecuteCommand(cmdARJ)
-        ' A failed archive insert returns False without a message and without writing detail rows.
-        If ex.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then Return False
+        ' A failed archive insert shows a message and returns False without writing detail rows.
+        If ex.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then
+            BCCAS.Message.Error("Ошибка при добавлении сведений архивного файла в базу данных.", ex.Error, Me.Text)
+            Return False
+        End If
         Dim ARJ_ID As Integer = CInt(cmdARJ.Parameters("@ARJ_ID").Value)
 
         ' добавить в базу данных информацию о каждом файле-запросе ВБК

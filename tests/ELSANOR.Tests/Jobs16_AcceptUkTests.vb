@@ -223,6 +223,11 @@ Public Class Jobs16_AcceptUkTests
         Dim requests = {gPathToVBKRequest, gPathToVBKRequest_KA, gPathToVBKRequest_ARJ}
         Dim main = MainWindow()
         Try
+            ' A remembered request folder that is gone leaves the archive list empty.
+            gPathToVBKRequest_KA = IO.Path.Combine(folder, "gone")
+            Using a As New FrmVBKRequestArch
+                Assert.Equal(0, a.gridZAPROS.RowCount)
+            End Using
             gPathToVBKRequest = folder : gPathToVBKRequest_KA = folder : gPathToVBKRequest_ARJ = folder
             Using answers = New ModalAnswers() With {.Yes = True}
                 answers.Answer(Of FrmVBKRequest)(
