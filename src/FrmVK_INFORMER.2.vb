@@ -54,6 +54,7 @@ Partial Public Class FrmVK_INFORMER
         Dim FrmVK_INFORMER_Filtr As New FrmVK_INFORMER_Filtr
         ' ShowDialog blocks until the filter window is closed.
         FrmVK_INFORMER_Filtr.ShowDialog()
+        FrmVK_INFORMER_Filtr.Dispose()
         ' The list is refilled no matter how the filter window was closed, even if it was
         ' cancelled.
         FillVK_INFORMER_MAIN()
