@@ -19,7 +19,7 @@ Partial Public Class FrmVK_INFORMER
     Dim AlphaChar As List(Of String) = New List(Of String)(New String() {"A", "B", "C", "D", "E", "F", "G", "H", "I", "J", "K", "L", "M", "N", "O", "P", "Q", "R", "S", "T", "U", "V", "W", "X", "Y", "Z"})
     Dim AlphaChar_Cur_Index As Integer = AlphaChar.FindIndex(Function(value As String) value(0) = CurColumnChar)
 
-    If AlphaChar_Cur_Index > -1 Then
+    If AlphaChar_Cur_Index > -1 AndAlso AlphaChar_Cur_Index < AlphaChar.Count - 1 Then
       GetNextColumnChar = AlphaChar.Item(AlphaChar_Cur_Index + 1)
     Else
       GetNextColumnChar = ""
@@ -61,7 +61,7 @@ Partial Public Class FrmVK_INFORMER
       End Select
 
       ' 11–14 take "часов" even though they end in 1–4; this check overrides the digit rule above.
-      Select Case CType(DiffHour, Integer)
+      Select Case CType(DiffHour, Integer) Mod 100
         Case 11, 12, 13, 14
           Hour = " часов" 'часов  
       End Select
@@ -96,8 +96,8 @@ Partial Public Class FrmVK_INFORMER
               ' секунд".
               Dim Min As String = CInt(Math.Floor((Result.ReturnValue) / 60)).ToString()
               Dim Sec As String = (Result.ReturnValue Mod 60).ToString()
-              Select Case Min
-                Case "11", "12", "13", "14"
+              Select Case CInt(Min) Mod 100
+                Case 11, 12, 13, 14
                   Min += " минут"
                 Case Else
                   Select Case CInt(Min.Substring(Min.Length - 1, 1))
@@ -185,6 +185,9 @@ Partial Public Class FrmVK_INFORMER
       UpdateCmd.BeginExecuteNonQuery(callBack, UpdateCmd)
     Catch ex As Exception
       Message.Error("Произошла ошибка при выполнении анализа документов валютного контроля.", ex, Me.Text)
+      Me.isUpdate = False
+      Me.picWait.Visible = False
+      Me.btnRefresh.Enabled = True
     End Try
   End Sub
 
@@ -200,9 +203,11 @@ Partial Public Class FrmVK_INFORMER
       ' @RC is filled only after EndExecuteNonQuery returns, so it must be read after that call.
       Me.Invoke(New EndUpdateVK_Informer(AddressOf EndUpdateVK_INFORMER_Async), CType(UpdateCmd.Parameters("@RC").Value, Integer))
     Catch ex As Exception
-      Message.Error("Ошибка при выполнении анализа документов валютного контроля.", ex, "Анализ документов ВК")
-      Me.picWait.Visible = False
-      Me.btnRefresh.Enabled = True
+      Me.Invoke(New System.Action(Sub()
+                             Message.Error("Ошибка при выполнении анализа документов валютного контроля.", ex, "Анализ документов ВК")
+                             Me.picWait.Visible = False
+                             Me.btnRefresh.Enabled = True
+                           End Sub))
     Finally
       Me.isUpdate = False
       If UpdateCmd.Connection.State = ConnectionState.Open Then UpdateCmd.Connection.Close()
@@ -306,7 +311,7 @@ Partial Public Class FrmVK_INFORMER
       Else
         ' The detail rows must match the selected main row's type, message type and description.
         ' When chkStatus is on, rows with STATUS true are left out.
-        Me.gridVK_INFORM.SetFilter("DOC_TYPE='" & Me.gridVK_INFORM_MAIN.CurrentRow.Cells.Item("MAIN_DOC_TYPE").FormattedValue & "' AND MSG_TYPE = " & Me.gridVK_INFORM_MAIN.CurrentRow.Cells.Item("MAIN_MSG_TYPE").FormattedValue & " AND DESCRIPTION = '" & Me.gridVK_INFORM_MAIN.CurrentRow.Cells.Item("MAIN_DESCRIPTION").FormattedValue & "'" & IIf(Me.chkStatus.Checked, " AND (STATUS IS NULL OR STATUS = 'FALSE')", ""))
+        Me.gridVK_INFORM.SetFilter("DOC_TYPE='" & Me.gridVK_INFORM_MAIN.CurrentRow.Cells.Item("MAIN_DOC_TYPE").FormattedValue & "' AND MSG_TYPE = " & Me.gridVK_INFORM_MAIN.CurrentRow.Cells.Item("MAIN_MSG_TYPE").FormattedValue & " AND DESCRIPTION = '" & Convert.ToString(Me.gridVK_INFORM_MAIN.CurrentRow.Cells.Item("MAIN_DESCRIPTION").FormattedValue).Replace("'", "''") & "'" & IIf(Me.chkStatus.Checked, " AND (STATUS IS NULL OR STATUS = 'FALSE')", ""))
       End If
 
       If Me.chkStatus.Checked Then
