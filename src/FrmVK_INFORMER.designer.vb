@@ -669,7 +669,7 @@ Partial Class FrmVK_INFORMER
         Me.D_PS.HeaderText = "Дата УК"
         Me.D_PS.Name = "D_PS"
         Me.D_PS.ReadOnly = True
-        Me.D_PS.Width = 5
+        Me.D_PS.Width = 93
         '
         'N_KONTR
         '
