@@ -89,6 +89,7 @@ Public Class FrmVidopOrVid_Uslug
         If bISFnd = False Then
             MsgBox("Информация не найдена.", MsgBoxStyle.Information, frmFind.Text)
         End If
+        frmFind.Dispose()
         '-----------------------------------------------------------
     End Sub
 
