@@ -138,8 +138,9 @@ Public Class FrmViewSendCB_PS
             ' prompt. The last three characters of the archive name become "*", so
             ' "PS12345678001.ARJ" is passed as "PS12345678001.*" and every file sharing that base
             ' name is included. The paths are quoted so spaces survive, and Wait=True blocks the
-            ' form until ARJ32 exits.
-            Shell("""" & strTemp_02 & """ e -y """ & Mid(strTemp_00, 1, Len(strTemp_00) - 3) & "*"" """ & Trim(strTemp_01) & """", AppWinStyle.Hide, True)
+            ' form until ARJ32 exits. The folder ends in a backslash, doubled so the closing quote
+            ' stays a quote, or ARJ32 reads it as a file mask.
+            Shell("""" & strTemp_02 & """ e -y """ & Mid(strTemp_00, 1, Len(strTemp_00) - 3) & "*"" """ & Trim(strTemp_01) & "\\""", AppWinStyle.Hide, True)
 
             ' The status panel is set to a single space after both success and failure.
             StatusBarPanel1.Text = " "
@@ -344,8 +345,8 @@ Public Class FrmViewSendCB_PS
 
         Try
             pTemp01.StartInfo.FileName = FileIExplorerTemp01
-            pTemp01.StartInfo.WorkingDirectory = PathIExplorerTemp01
-            pTemp01.StartInfo.Arguments = XMLFileTemp01
+            pTemp01.StartInfo.WorkingDirectory = Path.GetDirectoryName(FileIExplorerTemp01)
+            pTemp01.StartInfo.Arguments = """" & XMLFileTemp01 & """"
             pTemp01.StartInfo.WindowStyle = ProcessWindowStyle.Normal
             pTemp01.Start()
         Catch ex As Exception
