@@ -43,6 +43,13 @@ Public Class FrmWARN_173_19_1
 
         If Not (DS Is Nothing) Then
             grid.UpdateDataSource(DS.Tables(0))
+        Else
+            grid.UpdateDataSource(New DataTable())
+            Me.btnPrint.Enabled = False
+            Me.btnDetails.Enabled = False
+            Me.btnExcel.Enabled = False
+            Me.btnUK_REPORT.Enabled = False
+            Exit Sub
         End If
 
 
