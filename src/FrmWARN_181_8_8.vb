@@ -153,7 +153,7 @@ Public Class FrmWARN_181_8_8
         vForm.Show()
 
         ' Отчет
-        FrmReportViewer.Print_WARN_181_8_8(0, RESIDENT_IDForRep, PS_IDForRep, pD_DOC_C, pD_DOC_PO, pDAYS_BEFORE_SROK, GROUP_IDForRep, pPR_SUM_C, pPR_EXIST_PD4, pPR_SUM_KR, pGROUP, pRESIDENT, pUK)
+        vForm.Print_WARN_181_8_8(0, RESIDENT_IDForRep, PS_IDForRep, pD_DOC_C, pD_DOC_PO, pDAYS_BEFORE_SROK, GROUP_IDForRep, pPR_SUM_C, pPR_EXIST_PD4, pPR_SUM_KR, pGROUP, pRESIDENT, pUK)
 
 
     End Sub
