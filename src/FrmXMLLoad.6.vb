@@ -40,10 +40,10 @@ Partial Public Class FrmXMLLoad
                         IMPORT_EXPORT_DATA.WriteRow(sw, "Предварительная проверка существования в базе данных загружаемых из XML-файла платежей по дате платежа и номеру референса:")
                         IMPORT_EXPORT_DATA.WriteRow(sw, "Некорректная дата референса: """ & XMLCurNode.ChildNodes.Item(i).InnerText & """")
                         ' In a real load, the first bad date aborts before any lookup or deletion.
-                        ' In check mode it is only logged.
+                        ' In check mode it is logged and marks the run as failed.
+                        Result = False
                         If Not OnlyCheck Then
                             IMPORT_EXPORT_DATA.WriteRow(sw, "Загрузка платежей прервана. Исправьте дату и осуществите загрузку повторно.")
-                            Result = False
                             Return Result
                         End If
                         IMPORT_EXPORT_DATA.WriteLine(sw)
@@ -57,9 +57,9 @@ Partial Public Class FrmXMLLoad
                         IMPORT_EXPORT_DATA.WriteLine(sw)
                         IMPORT_EXPORT_DATA.WriteRow(sw, "Предварительная проверка существования в базе данных загружаемых из XML-файла платежей по дате платежа и номеру референса:")
                         IMPORT_EXPORT_DATA.WriteRow(sw, "Длина номера референса,более 100 символов: """ & XMLCurNode.ChildNodes.Item(i).InnerText & """")
+                        Result = False
                         If Not OnlyCheck Then
                             IMPORT_EXPORT_DATA.WriteRow(sw, "Загрузка платежей прервана. Исправьте длину и осуществите загрузку повторно.")
-                            Result = False
                             Return Result
                         End If
                         IMPORT_EXPORT_DATA.WriteLine(sw)
