@@ -321,16 +321,18 @@ Public Class FrmXmlDoc_1216_JOURNAL
 
     Private Sub dateSelectDATE_F_FROM_Click(sender As System.Object, e As System.EventArgs) Handles dateSelectDATE_F_FROM.Click
         Dim sDate As String = dateDATE_F_BEG.Text.Trim()
-        Dim frm As New FrmMonth(sDate, False)
-        frm.ShowDialog()
-        ' A blank result from the calendar keeps the text that was there before.
-        dateDATE_F_BEG.Text = IIf(frm.sDate.Trim().Length > 0, frm.sDate.Trim(), dateDATE_F_BEG.Text)
+        Using frm As New FrmMonth(sDate, False)
+            frm.ShowDialog()
+            ' A blank result from the calendar keeps the text that was there before.
+            dateDATE_F_BEG.Text = IIf(frm.sDate.Trim().Length > 0, frm.sDate.Trim(), dateDATE_F_BEG.Text)
+        End Using
     End Sub
 
     Private Sub dateSelectDATE_F_TO_Click(sender As System.Object, e As System.EventArgs) Handles dateSelectDATE_F_TO.Click
         Dim sDate As String = dateDATE_F_END.Text.Trim()
-        Dim frm As New FrmMonth(sDate, False)
-        frm.ShowDialog()
-        dateDATE_F_END.Text = IIf(frm.sDate.Trim().Length > 0, frm.sDate.Trim(), dateDATE_F_END.Text)
+        Using frm As New FrmMonth(sDate, False)
+            frm.ShowDialog()
+            dateDATE_F_END.Text = IIf(frm.sDate.Trim().Length > 0, frm.sDate.Trim(), dateDATE_F_END.Text)
+        End Using
     End Sub
 End Class
