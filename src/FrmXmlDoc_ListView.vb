@@ -30,8 +30,9 @@ Public Class FrmXmlDoc_ListView
             ' The load dialog is deferred until Load has finished, so the form is already on
             ' screen. An empty list prompts a load at once.
             Me.BeginInvoke(New System.Action(Sub()
-                                          Dim ddd As New FrmXmlDoc_PsLoad
-                                          ddd.ShowDialog()
+                                          Using ddd As New FrmXmlDoc_PsLoad
+                                              ddd.ShowDialog()
+                                          End Using
                                           Fill_VBK()
                                       End Sub))
 
