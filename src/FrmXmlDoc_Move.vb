@@ -253,7 +253,7 @@ Public Class FrmXmlDoc_Move
         txtUK.Text = String.Format(txtUK.Text, If(Me.IsContract, "контракта", "кредитного договора"))
         gbKB.Text = String.Format(gbKB.Text, If(Me.IsContract, "контракта", "договора"))
 
-        Dim oClose As String = PS_MOVE.O_CLOSE
+        Dim oClose As String = If(PS_MOVE.O_CLOSE, String.Empty)
         Dim d_close As Date = PS_MOVE.D_CLOSE
         ' IndexOf is a plain substring search, so any close reason text containing these pieces
         ' counts. Basis 10.2 can be chosen only when the reason contains 6.1.3 or 7.1.3.
