@@ -678,7 +678,7 @@ Partial Public Class FrmXmlDoc_PsLoad
             End If
             ' Формируем строку соответствующего отчета
             sb.AppendFormat("|{0} {1}      {2}          {3}         {4}      {5}|" & vbCrLf,
-                            numDoc, fileName_, If(ReadDocSuccess, "да ", "нет"), If(isVbkCorrect, "да ", "нет"), If(isVbkCorrect, npunkt_181, "".PadLeft(4)), nds_txt.PadLeft(22))
+                            numDoc, fileName_.PadRight(39), If(ReadDocSuccess, "да ", "нет"), If(isVbkCorrect, "да ", "нет"), If(isVbkCorrect, npunkt_181, "".PadLeft(4)), nds_txt.PadLeft(22))
 
             ' Warnings are added to allErrors after the record row has been written, so they are
             ' listed under that record even though it was accepted.
@@ -783,6 +783,7 @@ Partial Public Class FrmXmlDoc_PsLoad
                             "Отклонено : " & CStr(ALL_COUNT - GOOD_COUNT) & vbCrLf & vbCrLf &
                             "Путь к файлу протокола :" & vbCrLf & fileName,
                             Me.Text)
+        Return True
     End Function
 #End Region
 
