@@ -35,9 +35,13 @@ Partial Public Class FrmXmlDoc_PsLoad
             Case "vbk_kr3"
                 cmd.CommandText = "dbo.XML_VBK_LOAD_VBK_CREDIT_138_R3_R2_R1_KR"
             Case Else
-                ' This message box is shown even when showError is False, and msgError is left
-                ' unchanged.
-                Message.Error(String.Format("Неизвестное значение типа ВБК «{0}» (элемент <RepType>).", RepType), Me.Text)
+                ' This message box is shown only when showError is True; otherwise msgError is
+                ' filled.
+                If showError Then
+                    Message.Error(String.Format("Неизвестное значение типа ВБК «{0}» (элемент <RepType>).", RepType), Me.Text)
+                Else
+                    msgError = String.Format("Неизвестное значение типа ВБК «{0}» (элемент <RepType>).", RepType)
+                End If
                 Return False
         End Select
 
