@@ -34,7 +34,7 @@ Public Class FrmXmlDoc_PsMod
                     ' give 6.
                     maxID = (From r As DataGridViewRow In _gvMOD.Rows
                            Where Integer.TryParse(CStr(r.Cells(Me.ModColumns(0)).Value), Nothing)
-                           Select Integer.Parse(CStr(r.Cells(Me.ModColumns(0)).Value))).Max() + 1
+                           Select Integer.Parse(CStr(r.Cells(Me.ModColumns(0)).Value))).DefaultIfEmpty(0).Max() + 1
                 End If
                 tbD115.Text = maxID.ToString()
                 SetDate(tbD116, "")
