@@ -139,7 +139,8 @@ Partial Public Class FrmXmlDoc_UKContract
                 ' numeric: "007" in one row and "7" in another count as duplicates. Rows are
                 ' scanned in order, so the first row of a pair to reach this check is the one
                 ' reported.
-                If gv.Rows.Cast(Of DataGridViewRow).Any(Function(r) r.Index <> iRow AndAlso r.Cells("D115").Value.ToString = XML_VBK_PS_MOD_CHANGE_NUM) Then
+                Dim otherChangeNum As Integer
+                If gv.Rows.Cast(Of DataGridViewRow).Any(Function(r) r.Index <> iRow AndAlso Integer.TryParse(r.Cells("D115").Value.ToString, otherChangeNum) AndAlso otherChangeNum = XML_VBK_PS_MOD_CHANGE_NUM) Then
                     Throw New Exception("Дублирование номера изменений в разделе I (строка с № " + XML_VBK_PS_MOD_CHANGE_NUM.ToString + ").")
                 End If
             Catch ex As Exception
