@@ -8,11 +8,9 @@ Partial Public Class FrmXmlDoc_UKContract
     ''' </summary>
     Private Function CheckOPLATA(ByRef gv As DataGridView) As Boolean
         For i As Integer = 0 To gv.RowCount - 1
-            ' VB keeps a loop-local Dim without an initializer across iterations, so numStr is not
-            ' reset per row. Every later message quotes numStr, the parsed D201 number, not the
-            ' grid position i + 1. When D201 is empty, numStr still holds the previous row's
-            ' number, or 0 on the first row.
-            Dim numStr As Integer
+            ' numStr is the number quoted in the later messages of this row. It starts as the
+            ' row's position and is replaced by D201 when that is non-empty.
+            Dim numStr As Integer = i + 1
             Try
                 ' -- D201  Порядковый номер платежа
                 Dim d201 As String = gv("D201", i).Value.ToString
@@ -196,7 +194,7 @@ Partial Public Class FrmXmlDoc_UKContract
                 ' -- D211  Признак изменения записи в платеже
                 Dim d211 As String = gv("D211", i).Value.ToString
                 If d211 <> "" Then
-                    If Not System.Text.RegularExpressions.Regex.IsMatch(d211, "^([0-9]+)|(\*(()|(\([0-9]+\))))$") Then
+                    If Not System.Text.RegularExpressions.Regex.IsMatch(d211, "^(([0-9]+)|(\*(()|(\([0-9]+\)))))$") Then
                         Throw New Exception(String.Format("Некорректное значение признака изменения " &
                                                           "записи в платеже (строка с № {0}).", numStr))
                     End If
