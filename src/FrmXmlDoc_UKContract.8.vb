@@ -215,7 +215,7 @@ Partial Public Class FrmXmlDoc_UKContract
         If Not checkVBK OrElse Me.Check() Then
             If Not saveVBK OrElse Me.Save() Then
                 'При принятии на обслуживание нужно проверять, чтобы был код 6.1.4. Письмо ЦБ № 93 - Т от 11.03.2020
-                If gvPS_PEREVOD.Rows(gvPS_PEREVOD.Rows.Count - 1).Cells("D114").Value.ToString.IndexOf("6.1.4") >= 0 Or _
+                If (gvPS_PEREVOD.Rows.Count > 0 AndAlso gvPS_PEREVOD.Rows(gvPS_PEREVOD.Rows.Count - 1).Cells("D114").Value.ToString.IndexOf("6.1.4") >= 0) Or _
                     tbP_CodeCountry.Text.Trim = "2" Then ' Для нерезидентов
                     Message.Warning("Невозможно принять на обслуживание контракт, снятый с учета на основании пункта 6.1.4 Инструкции БР № 181-И (переуступка прав в пользу нерезидента).", Me.Text)
                     Exit Sub
