@@ -270,6 +270,8 @@ Partial Public Class FrmXmlDoc_UKCredit
         Dim dtPlat As Date, dtOperation As Date
         For i As Integer = 0 To gv.RowCount - 1
             Try
+                ' The row's position is quoted in the messages until D201 gives its number.
+                NnumberInt = i + 1
                 N_OPER = gv("D201", i).Value.ToString
                 ' The sequence number is optional.
                 If N_OPER <> "" Then
@@ -362,7 +364,7 @@ Partial Public Class FrmXmlDoc_UKCredit
                 PriznakL = gv("D210", i).Value.ToString
                 ' The change flag is optional.
                 If PriznakL <> "" Then
-                    If Not Regex.IsMatch(PriznakL, "^([0-9]+)|(\*(()|(\([0-9]+\))))") Then
+                    If Not Regex.IsMatch(PriznakL, "^(([0-9]+)|(\*(()|(\([0-9]+\)))))$") Then
                         Throw New Exception(String.Format("Некорректное значение признака изменения записи в платеже (строка с № {0}).", NnumberInt))
                     ElseIf PriznakL.Length > 1 Then
                         Dim PriznakLInt As Integer
