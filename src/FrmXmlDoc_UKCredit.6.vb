@@ -14,9 +14,9 @@ Partial Public Class FrmXmlDoc_UKCredit
     Private Function CheckPD(ByRef gv As DataGridView) As Boolean
         For i As Integer = 0 To gv.RowCount - 1
             Try
-                ' d is the number shown in the later messages of this row. It is assigned only
-                ' when D301 is non-empty.
-                Dim d As Integer
+                ' d is the number shown in the later messages of this row. It starts as the row's
+                ' position and is replaced by D301 when that is non-empty.
+                Dim d As Integer = i + 1
                 ' Any exception raised inside this Try goes to the Catch below, and its message
                 ' becomes the warning text. This includes the one ToString raises on a cell whose
                 ' Value is Nothing.
@@ -129,7 +129,7 @@ Partial Public Class FrmXmlDoc_UKCredit
                 'D309
                 Dim s11 = gv.Item("D309", i).Value.ToString
                 If s11 <> "" Then
-                    If Not Regex.IsMatch(s11, "^([0-9]+)|(\*(()|(\([0-9]+\))))$") Then
+                    If Not Regex.IsMatch(s11, "^(([0-9]+)|(\*(()|(\([0-9]+\)))))$") Then
                         Throw New Exception(String.Format("Некорректное значение признака изменения записи в ПД (строка с № {0}).", d))
                     Else
                         ' A value longer than one character must carry a nonzero number: "15"
