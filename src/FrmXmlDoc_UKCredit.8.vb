@@ -19,7 +19,8 @@ Partial Public Class FrmXmlDoc_UKCredit
                 ' acceptance still leaves the record saved. Only the last transfer row's D122 is
                 ' tested. Or evaluates both sides, so the country code is read even when the D122
                 ' test already matched.
-                If gvPS_PEREVOD.Rows(gvPS_PEREVOD.Rows.Count - 1).Cells("D122").Value.ToString.IndexOf("6.1.4") >= 0 _
+                If (gvPS_PEREVOD.Rows.Count > 0 AndAlso
+                        Convert.ToString(gvPS_PEREVOD.Rows(gvPS_PEREVOD.Rows.Count - 1).Cells("D122").Value).IndexOf("6.1.4") >= 0) _
                         Or tbP_CodeCountry.Text.Trim = "2" Then
 
                     Message.Warning(
