@@ -93,9 +93,9 @@ Public Class FrmZADOLD
         Dim DR As DataRow = rqInfo.DT.Rows(0)
         With DR
             Me.tbD_IZM.Text = If(Not IsDBNull(.Item("D_IZM")), Format(.Item("D_IZM"), "dd.MM.yyyy"), "")
-            ' FindStringExact gives -1 when no item has this exact text, which leaves the kind
-            ' unselected and stops the save at the kind check.
-            Me.cmbKOD.SelectedIndex = Me.cmbKOD.FindStringExact(.Item("KOD").ToString())
+            ' The stored code maps to the item index used in BtnAdd_Click. An unknown code gives -1,
+            ' which leaves the kind unselected and stops the save at the kind check.
+            Me.cmbKOD.SelectedIndex = Array.IndexOf(New String() {"00151", "00152"}, .Item("KOD").ToString().Trim())
             Me.cmbVALK.Text = .Item("VALK").ToString()
             Me.tbSUMK.Text = .Item("SUMK").ToString()
             Me.tbPRIM.Text = .Item("PRIM").ToString()

@@ -162,7 +162,7 @@ Public Class Jobs_S8_CardsFiltersTests
                     chooseType(grid, "2")
                     Jobs06_UkMoreTests.WhenOpen(Of FrmZADOLD)(
                         Sub(d)
-                            debtEdited = Field(d, "tbD_IZM").Text & " " & Field(d, "tbSUMK").Text
+                            debtEdited = Field(d, "tbD_IZM").Text & " " & Field(d, "tbSUMK").Text & " | " & Field(d, "cmbKOD").Text
                             d.Close()
                         End Sub)
                     DocumentJobs.Handler(card, "btnEditPD_Click", card, EventArgs.Empty)
@@ -174,6 +174,7 @@ Public Class Jobs_S8_CardsFiltersTests
             Assert.Equal({"2 ", "3 S8-ВБК", "4 ", "5 S8-СВОЙ"}, listed.OrderBy(Function(x) x))
             Assert.Equal({"2 01.06.2012 00151 70", "4 02.07.2012 S8 30"}, others)
             Assert.StartsWith("01.06.2012 70", debtEdited)
+            Assert.EndsWith(" | Начисление начальной задолженности в новой валюте", debtEdited) ' its stored kind 00151 shown
             Assert.Equal({"2 01.06.2012 00151 70"}, othersLeft)
             Assert.Equal("True: Добавить ПД, Добавить ПД из переводной ВБК, Редактировать, Удалить", menuShown)
             Assert.Equal("S8-ВБК 100,00", edited)
