@@ -145,8 +145,11 @@ Public Class FrmZARUBEZH_SCHET
         If gridZARUBEZH_SCHET.CurrentRow IsNot Nothing Then
 
             'создание формы карточки
-            Dim frm As New FrmZARUBEZH_SCHETD(Action.Edit, MDI.CurrentID.RESIDENT_ID, CInt(gridZARUBEZH_SCHET.CurrentRow.Cells("SCHET_ID").FormattedValue))
-            frm.ShowDialog()
+            Using frm As New FrmZARUBEZH_SCHETD(Action.Edit, MDI.CurrentID.RESIDENT_ID, CInt(gridZARUBEZH_SCHET.CurrentRow.Cells("SCHET_ID").FormattedValue))
+                If frm.CanShow Then
+                    frm.ShowDialog()
+                End If
+            End Using
 
             'обновление данных
             ReadZARUBEZH_SCHET()
