@@ -20,6 +20,7 @@ Partial Public Class FrmStreamPrintVBK_SPD
         ' whitespace-only result keeps the field's current text, left untrimmed, while a chosen
         ' value is stored trimmed.
         tbLAST_EVENT_BEG.Text = IIf(frm.sDate.Trim.Length > 0, frm.sDate.Trim, tbLAST_EVENT_BEG.Text)
+        frm.Dispose()
 
     End Sub
 
@@ -34,6 +35,7 @@ Partial Public Class FrmStreamPrintVBK_SPD
         frm.ShowDialog()
 
         tbD_CLOSE_END.Text = IIf(frm.sDate.Trim.Length > 0, frm.sDate.Trim, tbD_CLOSE_END.Text)
+        frm.Dispose()
 
     End Sub
 
@@ -44,6 +46,7 @@ Partial Public Class FrmStreamPrintVBK_SPD
         frm.ShowDialog()
 
         tbD_OFORM_PEREVOD_END.Text = IIf(frm.sDate.Trim.Length > 0, frm.sDate.Trim, tbD_OFORM_PEREVOD_END.Text)
+        frm.Dispose()
 
     End Sub
 
@@ -54,6 +57,7 @@ Partial Public Class FrmStreamPrintVBK_SPD
         frm.ShowDialog()
 
         tbD_PS_MOD_END.Text = IIf(frm.sDate.Trim.Length > 0, frm.sDate.Trim, tbD_PS_MOD_END.Text)
+        frm.Dispose()
 
     End Sub
 
@@ -64,6 +68,7 @@ Partial Public Class FrmStreamPrintVBK_SPD
         frm.ShowDialog()
 
         tbD_ACCEPT_SPD_END.Text = IIf(frm.sDate.Trim.Length > 0, frm.sDate.Trim, tbD_ACCEPT_SPD_END.Text)
+        frm.Dispose()
 
     End Sub
 
@@ -74,6 +79,7 @@ Partial Public Class FrmStreamPrintVBK_SPD
         frm.ShowDialog()
 
         tbD_ACCEPT_SVO_END.Text = IIf(frm.sDate.Trim.Length > 0, frm.sDate.Trim, tbD_ACCEPT_SVO_END.Text)
+        frm.Dispose()
 
     End Sub
 
@@ -84,6 +90,7 @@ Partial Public Class FrmStreamPrintVBK_SPD
         frm.ShowDialog()
 
         tbLAST_EVENT_END.Text = IIf(frm.sDate.Trim.Length > 0, frm.sDate.Trim, tbLAST_EVENT_END.Text)
+        frm.Dispose()
 
     End Sub
 
