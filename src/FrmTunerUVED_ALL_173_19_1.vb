@@ -103,6 +103,7 @@ Public Class FrmTunerUVED_ALL_173_19_1
             End If
 
         End If
+        SetBtns()
 
     End Sub
 
