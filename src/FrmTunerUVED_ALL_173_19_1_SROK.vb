@@ -106,6 +106,7 @@ Public Class FrmTunerUVED_ALL_173_19_1_SROK
             If prNAMER = False Then ChkListBox1.Items.Add("Краткое наименование Клиента Банка")
             If prE_MAIL = False Then ChkListBox1.Items.Add("E-mail Клиента Банка")
         End If
+        SetBtns()
     End Sub
 
     Private Sub BtnUpBegin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnUpBegin.Click
