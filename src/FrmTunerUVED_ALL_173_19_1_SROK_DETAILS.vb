@@ -113,6 +113,7 @@ Public Class FrmTunerUVED_ALL_173_19_1_SROK_DETAILS
 
 			ChkListBox1.Items.Add("Произвольный текст 6")
 			ChkListBox1.Items.Add("Произвольный текст 7")
+			SetBtns()
 
 			Exit Sub
 		End If
