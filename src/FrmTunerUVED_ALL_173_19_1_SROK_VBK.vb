@@ -90,6 +90,7 @@ Public Class FrmTunerUVED_ALL_173_19_1_SROK_VBK
       ChkListBox1.Items.Add("Произвольный текст 6")
       ChkListBox1.Items.Add("Произвольный текст 7")
     End If
+    Call SetBtns()
   End Sub 'FrmTunerFileName_Load
 
   Private Sub BtnUpBegin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnUpBegin.Click
