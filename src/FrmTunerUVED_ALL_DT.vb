@@ -93,6 +93,7 @@ Public Class FrmTunerUVED_ALL_DT
             If pr_E_MAIL = False Then ChkListBox1.Items.Add("E-mail Клиента Банка")
             Exit Do
         Loop
+        SetBtns()
     End Sub
 
     ''' <summary>
