@@ -145,6 +145,7 @@ Public Class FrmTunerUVED_ALL_ENDPS
             End If
 
         End If
+        Call SetBtns()
 
     End Sub
 
