@@ -101,6 +101,7 @@ Public Class FrmTunerUVED_ALL_RUB
                 Me.ChkListBox1.Items.Add("E-mail Клиента Банка")
             End If
         End If
+        Call SetBtns()
 
     End Sub
 
