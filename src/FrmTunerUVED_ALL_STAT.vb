@@ -99,6 +99,7 @@ Public Class FrmTunerUVED_ALL_STAT
                 ChkListBox1.Items.Add("E-mail Клиента Банка")
             End If
         End If
+        Call SetBtns()
     End Sub
 
     Private Sub BtnUpBegin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnUpBegin.Click
