@@ -102,6 +102,7 @@ Public Class FrmTunerUVED_ENDPS
                 ChkListBox1.Items.Add("E-mail Клиента Банка")
             End If
         End If
+        SetBtns()
     End Sub
 
     ''' <summary>
