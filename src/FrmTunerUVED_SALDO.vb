@@ -97,6 +97,7 @@ Public Class FrmTunerUVED_SALDO
             If prE_MAIL = False Then ChkListBox1.Items.Add("E-mail Клиента Банка")
 
         End If
+        Call SetBtns()
 
     End Sub
 #End Region
