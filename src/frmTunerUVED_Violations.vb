@@ -109,6 +109,7 @@ Public Class FrmTunerUVED_VIOLATIONS
             If prNAMER = False Then Me.ChkListBox1.Items.Add("Краткое наименование Клиента Банка")
             If prE_MAIL = False Then Me.ChkListBox1.Items.Add("E-mail Клиента Банка")
         End If
+        SetBtns()
     End Sub
 
     Private Sub BtnUpBegin_Click(sender As Object, e As EventArgs) Handles BtnUpBegin.Click
