@@ -525,6 +525,9 @@ Public Class FrmTunerUVED_RUB
             If chkPADL_NPP.Checked = True Then
                 lblCount_Symbols.Enabled = True
                 NumUpDnCount_Symbols.Enabled = True
+            Else
+                lblCount_Symbols.Enabled = False
+                NumUpDnCount_Symbols.Enabled = False
             End If
         End If
         MakeFileName()
