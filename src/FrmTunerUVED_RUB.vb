@@ -123,6 +123,7 @@ Public Class FrmTunerUVED_RUB
                 ChkListBox1.Items.Add("E-mail Клиента Банка")
             End If
         End If
+        SetBtns()
 
     End Sub
 
