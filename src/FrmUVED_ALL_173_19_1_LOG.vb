@@ -328,10 +328,8 @@ Partial Public Class FrmUVED_ALL_173_19_1_LOG
     Private Sub BtnFilter_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnFilter.Click
         If Check() Then
             FillGrid(True)
+            LastVariantFiltr()
         End If
-
-        ' The current controls are remembered even when Check rejects the range.
-        LastVariantFiltr()
 
     End Sub
     'Проверка даты
