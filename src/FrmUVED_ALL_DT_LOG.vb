@@ -335,9 +335,8 @@ Public Class FrmUVED_ALL_DT_LOG
     Private Sub BtnFilter_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnFilter.Click
         If Check() Then
             FillGrid(True)
+            LastVariantFiltr()
         End If
-        ' The snapshot is taken even when Check fails.
-        LastVariantFiltr()
     End Sub
 
     Private Function Check() As Boolean
