@@ -371,9 +371,8 @@ Public Class FrmUVED_ALL_VAL_LOG
   Private Sub BtnFilter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnFilter.Click
     If Check() = True Then
       FillGrid(True)
+      LastVariantFiltr()
     End If
-    ' This runs even when Check fails, so the stored baseline takes the rejected values.
-    LastVariantFiltr()
   End Sub
 
   Private Function Check() As Boolean
