@@ -343,8 +343,11 @@ Partial Public Class FrmUVED_ALL_173_19_1
         End If
 
         Try
-            ' Reached only on success. Errors while deleting are ignored.
-            Kill(strFileTemp)
+            ' Reached only on success. Errors while deleting are ignored. A DOC saved into the
+            ' temp folder itself is the notice, so it stays.
+            If Not (chkboxToFile.Checked AndAlso rbtnDOC.Checked AndAlso strFileTemp.Trim = strFileLetter.Trim) Then
+                Kill(strFileTemp)
+            End If
         Catch ex As Exception
         End Try
 
