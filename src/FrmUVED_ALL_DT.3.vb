@@ -334,7 +334,10 @@ Partial Public Class FrmUVED_ALL_DT
         'после формирования уведомления файл необходимо удалить из каталога временных файлов
         Try
             ' Reached only on success; the failure exits above leave the temporary file in place.
-            Kill(strFilePathTempFileNameUved)
+            ' A DOC saved into the temp folder itself is the notice, so it stays.
+            If Not (chkboxToFile.Checked AndAlso rbtnDOC.Checked AndAlso strFilePathTempFileNameUved.Trim = strFilePathFileNameLetter.Trim) Then
+                Kill(strFilePathTempFileNameUved)
+            End If
         Catch ex As Exception
         End Try
 
