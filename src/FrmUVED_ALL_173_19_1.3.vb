@@ -317,10 +317,10 @@ Partial Public Class FrmUVED_ALL_173_19_1
                     ' String.Replace is case-sensitive and changes every ".DOC" in the path, so
                     ' the PDF name depends on the upper-case extension.
                     strFilePdf = strFilePdf.Replace(".DOC", ".PDF")
-                    ' A failed PDF export only shows a message. The function still goes on to log
-                    ' the notice and returns True.
+                    ' A failed PDF export shows a message and fails the notice before it is logged.
                     If GALDELIX.ExportWordDocToPDF(strFileTemp, True, strFilePdf) <> 0 Then
                         MsgBox("Ошибка при копировании из каталога временных файлов файла " & vbCrLf & strFileTemp & vbCrLf & "в каталог для писем и уведомлений в файл " & vbCrLf & strFilePdf, MsgBoxStyle.Exclamation, "Сообщение об ошибке")
+                        Return False
                     End If
                 End If
             End If
