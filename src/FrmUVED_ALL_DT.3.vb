@@ -298,11 +298,12 @@ Partial Public Class FrmUVED_ALL_DT
                         ' Replace is case-sensitive, so only an uppercase ".DOC" is swapped; for
                         ' example "A.DOC" becomes "A.PDF".
                         strFilePathFileNameLetterPDF = strFilePathFileNameLetterPDF.Replace(".DOC", ".PDF")
-                        ' A failed PDF export only shows a message and the row still counts as a
-                        ' success.
+                        ' A failed PDF export shows a message and fails the row before it is logged.
                         If GALDELIX.ExportWordDocToPDF(strFilePathTempFileNameUved, True, strFilePathFileNameLetterPDF) <> 0 Then
                             MsgBox("Ошибка при копировании из каталога временных файлов файла " + vbNewLine + strFilePathTempFileNameUved + vbNewLine + _
                                    "в каталог для писем и уведомлений в файл " + vbNewLine + strFilePathFileNameLetterPDF, vbExclamation, "Сообщение об ошибке")
+                            flagRes = False
+                            Exit Function
                         End If
                     End If
                 End If
