@@ -472,6 +472,7 @@ Partial Public Class FrmUVED_ALL_173_19_1
         ' earlier dialog would trigger a reload.
         FrmTunerUVED_ALL_173_19_1.saveFlag_Update_OK = False
         frmTuner.ShowDialog()
+        frmTuner.Dispose()
         If FrmTunerUVED_ALL_173_19_1.saveFlag_Update_OK Then
             ReadTunerFileName()
         End If
