@@ -83,6 +83,7 @@ Partial Public Class FrmUVED_ALL_173_19_1
     Private Sub btnShowJournal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnShowJournal.Click
         Dim frm As New FrmUVED_ALL_173_19_1_LOG
         frm.ShowDialog()
+        frm.Dispose()
 
         ' The selection is run again after the modal log dialog closes.
         btnSelect_Click(sender, EventArgs.Empty)
@@ -359,6 +360,7 @@ metkaExit:
         frm.TYPE_U = Convert.ToInt16(TYPE_U)
         frm.NameReport = NameReport.Trim
         frm.ShowDialog()
+        frm.Dispose()
 
         ' Settings are read again after the dialog, so changes made there take effect at once.
         ReadFromIniRekvResident()
