@@ -64,6 +64,7 @@ Partial Public Class FrmUVED_ALL_DT
         FrmTunerUVED_ALL_DT.saveFlag_Update_OK = False
 
         frm.ShowDialog()
+        frm.Dispose()
 
         If FrmTunerUVED_ALL_DT.saveFlag_Update_OK Then
             ReadTunerFileName()
@@ -148,6 +149,7 @@ Partial Public Class FrmUVED_ALL_DT
     Private Sub btnShowJournal_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnShowJournal.Click
         Dim frm As New FrmUVED_ALL_DT_LOG
         frm.ShowDialog()
+        frm.Dispose()
         btnSelect_Click(sender, EventArgs.Empty)
     End Sub
 
@@ -393,6 +395,7 @@ Partial Public Class FrmUVED_ALL_DT
             ' The requisites are reread after the dialog closes, whether or not anything was
             ' saved.
             .ShowDialog()
+            .Dispose()
         End With
 
         'Определение параметров реквизитов
