@@ -396,6 +396,7 @@ Partial Public Class FrmUVED_ALL_ENDPS
         ' trigger a reread.
         FrmTunerUVED_ALL_ENDPS.saveFlag_Update_OK = False
         frmA.ShowDialog()
+        frmA.Dispose()
         If FrmTunerUVED_ALL_ENDPS.saveFlag_Update_OK Then
             ' считать наименование файла и временного каталога с настройки
             ReadTunerFileName()
@@ -474,6 +475,7 @@ Partial Public Class FrmUVED_ALL_ENDPS
     Private Sub btnShowJournal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnShowJournal.Click
         Dim frmK As New FrmUVED_ALL_ENDPS_LOG()
         frmK.ShowDialog()
+        frmK.Dispose()
         ' The grid is reselected after the journal closes, with the journal button as sender.
         btnSelect_Click(sender, System.EventArgs.Empty)
     End Sub
