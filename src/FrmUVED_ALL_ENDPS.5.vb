@@ -290,6 +290,7 @@ Partial Public Class FrmUVED_ALL_ENDPS
         frm.TYPE_U = Convert.ToInt16(TYPE_U)
         frm.NameReport = NameReport.Trim
         frm.ShowDialog()
+        frm.Dispose()
 
         ' Reload after the dialog closes so changes made there apply to this form.
         ReadFromIniRekvResident()
