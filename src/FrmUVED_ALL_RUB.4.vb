@@ -438,6 +438,7 @@ Partial Public Class FrmUVED_ALL_RUB
         FrmTunerUVED_ALL_RUB.saveFlag_Update_OK = False
 
         F.ShowDialog()
+        F.Dispose()
         If FrmTunerUVED_ALL_RUB.saveFlag_Update_OK = True Then
             ReadTunerFileName()
         End If
@@ -513,6 +514,7 @@ Partial Public Class FrmUVED_ALL_RUB
     Private Sub btnShowJournal_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnShowJournal.Click
         Dim F As New FrmUVED_ALL_RUB_LOG
         F.ShowDialog()
+        F.Dispose()
 
         btnSelect_Click(sender, EventArgs.Empty)
     End Sub
