@@ -400,6 +400,7 @@ Partial Public Class FrmUVED_ALL_RUB
         ' ShowDialog blocks, so the settings are reread only after the dialog closes and pick up
         ' whatever it saved.
         FrmUVED_TunerRekvResident.ShowDialog()
+        FrmUVED_TunerRekvResident.Dispose()
         'Перечитываем настройки
         ReadFromIniRekvResident()
     End Sub
