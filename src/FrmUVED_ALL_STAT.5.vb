@@ -7,6 +7,7 @@ Partial Public Class FrmUVED_ALL_STAT
     Private Sub btnShowJournal_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnShowJournal.Click
         Dim FrmShowJournal As New FrmUVED_ALL_STAT_LOG
         FrmShowJournal.ShowDialog()
+        FrmShowJournal.Dispose()
         ' Reloads the list after the journal dialog closes.
         btnSelect_Click(sender, System.EventArgs.Empty)
     End Sub
@@ -279,6 +280,7 @@ Partial Public Class FrmUVED_ALL_STAT
         FrmtunerRekvResident.TYPE_U = Convert.ToInt16(TYPE_U)
         FrmtunerRekvResident.NameReport = NameReport.Trim
         FrmtunerRekvResident.ShowDialog()
+        FrmtunerRekvResident.Dispose()
         ' Rereads the settings the dialog may have saved.
         ReadFromIniRekvResident()
     End Sub
