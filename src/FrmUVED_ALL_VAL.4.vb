@@ -142,6 +142,7 @@ Partial Public Class FrmUVED_ALL_VAL
         FrmTunerUVED_ALL_VAL.saveFlag_Update_OK = False
 
         frmTuner.ShowDialog()
+        frmTuner.Dispose()
 
         ' Settings are reread only when the dialog reports a save.
         If FrmTunerUVED_ALL_VAL.saveFlag_Update_OK Then ReadTunerFileName()
@@ -413,6 +414,7 @@ Partial Public Class FrmUVED_ALL_VAL
         Dim frmLog As New FrmUVED_ALL_VAL_LOG
 
         frmLog.ShowDialog()
+        frmLog.Dispose()
 
         ' The journal passes its own button as sender, so the search reruns with FillGrid(True).
         Me.btnSelect_Click(sender, EventArgs.Empty)
