@@ -235,6 +235,7 @@ Partial Public Class FrmUVED_ALL_VAL
         FORM.TYPE_U = Convert.ToInt16(TYPE_U)
         FORM.NameReport = NameReport.Trim
         FORM.ShowDialog()
+        FORM.Dispose()
         ' The settings are re-read after the dialog closes, whatever the dialog result, so
         ' anything the dialog saved takes effect here.
         ReadFromIniRekvResident()
