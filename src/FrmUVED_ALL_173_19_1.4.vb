@@ -281,9 +281,8 @@ Partial Public Class FrmUVED_ALL_173_19_1
     Private Sub TunerTemplate()
         Dim strFileFullPath As String = ""
 
-        gPathTemplate = TxtTemplatePath.Text
-        ' Drops one trailing backslash so the joined path has a single separator. Unlike
-        ' RestoreTemplate, the text is not trimmed here.
+        gPathTemplate = TxtTemplatePath.Text.Trim
+        ' Drops one trailing backslash so the joined path has a single separator.
         If gPathTemplate.Length > 0 AndAlso gPathTemplate.Substring(gPathTemplate.Length - 1, 1) = "\" Then
             gPathTemplate = gPathTemplate.Substring(0, gPathTemplate.Length - 1)
         End If
