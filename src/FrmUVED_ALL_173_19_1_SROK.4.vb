@@ -454,7 +454,7 @@ Partial Public Class FrmUVED_ALL_173_19_1_SROK
     Private Sub TunerTemplate()
         Dim strFileName_Template As String = ""
 
-        Common.gPathTemplate = Me.TxtTemplatePath.Text
+        Common.gPathTemplate = Me.TxtTemplatePath.Text.Trim
         If Common.gPathTemplate.Substring(Common.gPathTemplate.Length - 1, 1) = "\" Then
             Common.gPathTemplate = Common.gPathTemplate.Substring(0, Common.gPathTemplate.Length - 1)
         End If
