@@ -218,7 +218,7 @@ Partial Public Class FrmUVED_ALL_ENDPS
 
     Private Sub TunerTemplate()
         Dim strFullNameTemolate As String = ""
-        gPathTemplate = TxtTemplatePath.Text
+        gPathTemplate = TxtTemplatePath.Text.Trim
 
         ' One trailing backslash is dropped so the separator added below is not doubled. This
         ' assumes a non-empty path, which the TextChanged handler ensures before enabling the
