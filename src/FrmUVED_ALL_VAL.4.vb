@@ -107,7 +107,7 @@ Partial Public Class FrmUVED_ALL_VAL
 
         Dim strFileTemplate As String = ""
 
-        gPathTemplate = TxtTemplatePath.Text
+        gPathTemplate = TxtTemplatePath.Text.Trim()
 
         ' The path must not be empty, since this check reads its last character outside the Try.
         ' One trailing backslash is dropped so the joined name has a single separator: "C:\T\"
@@ -181,8 +181,7 @@ Partial Public Class FrmUVED_ALL_VAL
         End Try
 
         gPathTemplate = TxtTemplatePath.Text.Trim()
-        ' Same non-empty rule as in TunerTemplate; here the text is trimmed first, there it is
-        ' not.
+        ' Same non-empty rule as in TunerTemplate.
         If gPathTemplate.Substring(gPathTemplate.Length - 1, 1) = "\" Then gPathTemplate = gPathTemplate.Substring(0, gPathTemplate.Length - 1)
 
         strFileTemplate = gPathTemplate & "\TEMPLATE_UVED_ALL_VAL_181I.DOC"
