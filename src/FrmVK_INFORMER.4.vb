@@ -27,10 +27,13 @@ Partial Public Class FrmVK_INFORMER
         End Try
         If VK.ExcelExt = "xls" Then
             'MS Excel имеет ограничения
-            If irow > 65536 Then
+            ' Data starts at row 5 and the formatting ranges reach one row past the data, so at
+            ' most 65 531 rows fit on an xls sheet.
+            If irow > 65531 Then
                 Message.Information("Количество строк, возвращенных запросом, превышает 65 536." + vbCrLf _
                         & "MS Excel имеет ограничение - не более 65 536 строк.", _
                         "Укажите дополнительные условия для уменьшения количества строк, возвращаемых запросом.", Me.Text)
+                XLS.Quit()
                 Exit Sub
             End If
         End If
@@ -49,9 +52,11 @@ Partial Public Class FrmVK_INFORMER
         Dim WB As Object = XLS.Workbooks.Add
         Dim currentSheet As Object = WB.Worksheets(1)     ' “екущий лист Excel-файла
         ' The column count is the number of visible grid columns plus one for the leading
-        ' row-number column. Example: five visible columns give icol = 6, so the data fills A to
+        ' row-number column, and one more when PRIM is hidden, since PRIM is always written.
+        ' Example: five visible columns with PRIM among them give icol = 6, so the data fills A to
         ' F.
         icol = gridVK_INFORM.VisibleColumnCount + 1 ' плюс один добавл€ем дл€ отсчета с единицы
+        If gridVK_INFORM.Columns("PRIM").Visible = False Then icol += 1
         ' VB array bounds are inclusive, so this holds irow+1 rows and icol+1 columns. The write
         ' to the sheet resizes to irow by icol, so the spare last row and column are not exported.
         Dim Mas_Str(irow, icol) As Object
@@ -134,7 +139,7 @@ Partial Public Class FrmVK_INFORMER
                 Mas_Str(i, l) = gridVK_INFORM.Rows(i).Cells("OPL_SUMP").FormattedValue
                 l += 1
             End If
-            If gridVK_INFORM.Rows(i).Cells("KONTR_SROK").Visible = True Then
+            If gridVK_INFORM.Columns("KONTR_SROK").Visible = True Then
                 Mas_Str(i, l) = gridVK_INFORM.Rows(i).Cells("KONTR_SROK").FormattedValue
                 l += 1
             End If
