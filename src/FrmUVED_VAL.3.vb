@@ -234,11 +234,12 @@ Partial Public Class FrmUVED_VAL
                     Dim strName_Msg_File_PDF As String = strName_Msg_File.Trim
                     'Формируем имя файла с уведомлением. 
                     strName_Msg_File_PDF = strName_Msg_File_PDF.Replace(".DOC", ".PDF")
-                    ' A failed PDF export only shows a message. The row still goes on to logging
-                    ' and is counted as successful.
+                    ' A failed PDF export shows a message and fails the row before logging.
                     If GALDELIX.ExportWordDocToPDF(strTempFilePath_Msg, True, strName_Msg_File_PDF) <> 0 Then
                         MsgBox("Ошибка при копировании из каталога временных файлов файла " & vbCrLf & strTempFilePath_Msg & _
                                vbCrLf & "в каталог для писем и уведомлений в файл " & vbCrLf & strName_Msg_File_PDF, MsgBoxStyle.Exclamation, "Сообщение об ошибке")
+                        FnResult = False
+                        Exit Function
                     End If
                 End If
                 '=============================================================================
