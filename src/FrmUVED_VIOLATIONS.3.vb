@@ -313,10 +313,11 @@ Partial Public Class FrmUVED_VIOLATIONS
 
                     NamePDF = NamePDF.Replace(".DOC", ".PDF")
 
-                    ' A failed export only shows a message. The row still goes on to logging and
-                    ' is returned as made.
+                    ' A failed export shows a message and fails the row before logging.
                     If GALDELIX.ExportWordDocToPDF(strTempFileWithPath, True, NamePDF) <> 0 Then
                         MsgBox("Ошибка при копировании из каталога временных файлов файла " & ControlChars.NewLine & strTempFileWithPath & ControlChars.NewLine & "в каталог для писем и уведомлений в файл " & ControlChars.NewLine & NamePDF, vbOKOnly + vbExclamation, "Сообщение об ошибке")
+                        retFunction = False
+                        Return retFunction
                     End If
 
                 End If
