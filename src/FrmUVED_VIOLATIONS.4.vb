@@ -410,6 +410,8 @@ Partial Public Class FrmUVED_VIOLATIONS
         Me.btnTunerTemplate.Enabled = False
         Me.btnRestoreTemplate.Enabled = False
         gPathTemplate = ""
+        ' While the box has focus the text may be a partial path, so the check waits for Validated.
+        If sender IsNot Nothing AndAlso TxtTemplatePath.Focused Then Exit Sub
 
         If TxtTemplatePath.Text.Trim.Length > 0 Then
 
@@ -451,6 +453,10 @@ Partial Public Class FrmUVED_VIOLATIONS
 
             End If
         End If
+    End Sub
+
+    Private Sub TxtTemplatePath_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtTemplatePath.Validated
+        TxtTemplatePath_TextChanged(Nothing, EventArgs.Empty)
     End Sub
 
     Private Sub TxtFilePath_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtFilePath.TextChanged
