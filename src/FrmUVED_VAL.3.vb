@@ -273,7 +273,8 @@ Partial Public Class FrmUVED_VAL
         ' the filled copy in the temp folder.
         Try
             'Удаляем временный файл уведомления
-            Kill(strTempFilePath_Msg)
+            ' A DOC letter written straight into the temp folder is that file, so it is kept.
+            If rbtnDOC.Checked = False OrElse strTempFilePath_Msg.Trim() <> strName_Msg_File.Trim() Then Kill(strTempFilePath_Msg)
         Catch ex As Exception
             'В случае если документ открыт - будет ошибка, а нам это надо! ;)
         End Try
