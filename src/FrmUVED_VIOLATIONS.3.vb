@@ -353,7 +353,8 @@ Partial Public Class FrmUVED_VIOLATIONS
         Try
             ' This cleanup is reached only on full success. Every early return leaves the temp
             ' file behind.
-            FileSystem.Kill(strTempFileWithPath)
+            ' A DOC letter written straight into the temp folder is that file, so it is kept.
+            If rbtnDOC.Checked = False OrElse strTempFileWithPath.Trim() <> strLetterFile.Trim() Then FileSystem.Kill(strTempFileWithPath)
         Catch ex As Exception
         End Try
 
