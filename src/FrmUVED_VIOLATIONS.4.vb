@@ -349,9 +349,9 @@ Partial Public Class FrmUVED_VIOLATIONS
             cmbResidents.SelectedIndex = 0
         End If
         Me.CmbStatusUved.SelectedIndex = 0
-        ' Now.Month - 1 turns months 1 to 12 into indexes 0 to 11, so March gives 2. The year is
-        ' set to the last entry.
-        Me.cmbMonth.SelectedIndex = Now.Month - 1
+        ' gBaseDate.Month - 1 turns months 1 to 12 into indexes 0 to 11, so March gives 2. The
+        ' year is set to the last entry, the base date's year, as in Load.
+        Me.cmbMonth.SelectedIndex = gBaseDate.Month - 1
         Me.cmbYear.SelectedIndex = cmbYear.Items.Count - 1
         btnSelect_Click(btnSelect, System.EventArgs.Empty)
     End Sub
