@@ -22,7 +22,7 @@ Partial Public Class FrmVK_INFORMER
         ' compared as quoted text.
         gridVK_INFORM.SetFilter("DOC_TYPE='" & gridVK_INFORM_MAIN.CurrentRow.Cells("MAIN_DOC_TYPE").FormattedValue _
                                 & "' AND MSG_TYPE = " & gridVK_INFORM_MAIN.CurrentRow.Cells("MAIN_MSG_TYPE").FormattedValue _
-                                & " AND DESCRIPTION = '" & gridVK_INFORM_MAIN.CurrentRow.Cells("MAIN_DESCRIPTION").FormattedValue _
+                                & " AND DESCRIPTION = '" & Convert.ToString(gridVK_INFORM_MAIN.CurrentRow.Cells("MAIN_DESCRIPTION").FormattedValue).Replace("'", "''") _
                                 & "'" & IIf(chkStatus.Checked = True, " AND (STATUS IS NULL OR STATUS = 'FALSE')", ""))
         lbErr_Name.Text = gridVK_INFORM_MAIN.CurrentRow.Cells("MAIN_DESCRIPTION").FormattedValue.ToString & ":"
         ' The layout follows the filter, so the visible columns match the document kind of the

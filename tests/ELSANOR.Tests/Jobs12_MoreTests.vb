@@ -45,7 +45,8 @@ Public Class Jobs12_MoreTests
     End Function
 
     ' 12.1 Информер валютного контроля: a message of the analysis is listed under its kind; «Не отображать
-    ' информационное сообщение» hides it (its status is saved and the list shows only shown messages).
+    ' информационное сообщение» hides it (its status is saved and the list shows only shown messages). A kind whose text
+    ' quotes a name ('...') lists its message too.
     <Fact>
     Public Sub Informer_ListsAMessageAndHidesIt()
         Dim description = "Истекла дата " & Guid.NewGuid().ToString("N").Substring(0, 6)
@@ -56,11 +57,16 @@ Public Class Jobs12_MoreTests
         Dim client = SavedClient(db.ConnectionString(), "ООО «Информер»")
         Rows(db.ConnectionString(), "VK_INFORMER_INSERT", "@INF_ID", id, "@RESIDENT_ID", client, "@MSG_TYPE", 2,
              "@DESCRIPTION", description, "@DOC_TYPE", "PS", "@STATUS", False)
-        Dim listed = -1, left = -1
+        Dim quoted = "Истекла дата по УК 'Б' " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Rows(db.ConnectionString(), "VK_INFORMER_INSERT", "@INF_ID", id + 1, "@RESIDENT_ID", client, "@MSG_TYPE", 2,
+             "@DESCRIPTION", quoted, "@DOC_TYPE", "PS", "@STATUS", False)
+        Dim listed = -1, left = -1, listedQuoted = -1
         Dim main = MainWindow()
         Try
             Using answers = New ModalAnswers().Answer(Of FrmVK_INFORMER)(
                 Sub(f)
+                    f.gridVK_INFORM_MAIN.CurrentCell = f.gridVK_INFORM_MAIN.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("MAIN_DESCRIPTION").Value) = quoted).Cells("MAIN_DESCRIPTION")
+                    listedQuoted = f.gridVK_INFORM.Rows.Count
                     Dim row = f.gridVK_INFORM_MAIN.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("MAIN_DESCRIPTION").Value) = description)
                     f.gridVK_INFORM_MAIN.CurrentCell = row.Cells("MAIN_DESCRIPTION")
                     listed = f.gridVK_INFORM.Rows.Count
@@ -76,6 +82,7 @@ Public Class Jobs12_MoreTests
         End Try
         Assert.Equal(1, listed)
         Assert.Equal(0, left)
+        Assert.Equal(1, listedQuoted)
         Dim saved = Rows(db.ConnectionString(), "VK_INFORMER_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CInt(r("INF_ID")) = id)
         Assert.True(CBool(saved("STATUS")))
     End Sub
