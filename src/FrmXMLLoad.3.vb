@@ -34,7 +34,7 @@ Partial Public Class FrmXMLLoad
             ' Check-only mode writes a protocol but makes no _OUT result file.
             If OnlyCheck = False Then
                 ' Формирование выходного XML-файла с результатами загрузки
-                CreateResultXMLFile()
+                If Not CreateResultXMLFile() Then Exit Sub
             End If
 
             'Start Protocol
