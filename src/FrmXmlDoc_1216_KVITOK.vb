@@ -1053,6 +1053,7 @@ Public Class FrmXmlDoc_1216_KVITOK
         ' An empty result from the calendar, as after closing it without a choice, keeps the date
         ' already entered.
         Me.dateKVIT_BEG.Text = IIf(_Month.sDate.Trim().Length > 0, _Month.sDate.Trim(), Me.dateKVIT_BEG.Text)
+        _Month.Dispose()
 
     End Sub
 
@@ -1063,6 +1064,7 @@ Public Class FrmXmlDoc_1216_KVITOK
 
         _Month.ShowDialog()
         Me.dateKVIT_END.Text = IIf(_Month.sDate.Trim().Length > 0, _Month.sDate.Trim(), Me.dateKVIT_END.Text)
+        _Month.Dispose()
 
     End Sub
 
@@ -1072,6 +1074,7 @@ Public Class FrmXmlDoc_1216_KVITOK
 
         _Month.ShowDialog()
         Me.dateES_BEG.Text = IIf(_Month.sDate.Trim().Length > 0, _Month.sDate.Trim(), Me.dateES_BEG.Text)
+        _Month.Dispose()
 
     End Sub
 
@@ -1081,6 +1084,7 @@ Public Class FrmXmlDoc_1216_KVITOK
 
         _Month.ShowDialog()
         Me.dateES_END.Text = IIf(_Month.sDate.Trim().Length > 0, _Month.sDate.Trim(), Me.dateES_END.Text)
+        _Month.Dispose()
 
     End Sub
 
