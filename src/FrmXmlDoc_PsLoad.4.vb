@@ -354,7 +354,7 @@ Partial Public Class FrmXmlDoc_PsLoad
             '
             If IsDone Then
                 ' "да " is padded to three characters to match "нет" on failed rows.
-                protokol.AppendFormat("|{0}|{1}|      {2}      | {3} |" & vbNewLine, RowNum, fName, "да ", "".PadLeft(67))
+                protokol.AppendFormat("|{0}|{1,-39}|      {2}      | {3} |" & vbNewLine, RowNum, fName, "да ", "".PadLeft(67))
             Else
                 ' Each error comes back as a list of lines. The width 65 plus the two-character "-
                 ' " or "  " prefix gives the 67 used to blank the error column on success lines.
@@ -363,11 +363,11 @@ Partial Public Class FrmXmlDoc_PsLoad
                     For j As Integer = 0 To errs(i).Count - 1
                         Dim first As String = If(j = 0, "- ", "  ")
                         If i = 0 And j = 0 Then
-                            protokol.AppendFormat("|{0}|{1}|      {2}      | {3} |" & vbNewLine, RowNum, fName, "нет", first & errs(0)(0))
+                            protokol.AppendFormat("|{0}|{1,-39}|      {2}      | {3} |" & vbNewLine, RowNum, fName, "нет", first & errs(0)(0))
                         Else
                             ' Continuation lines pad the number and name cells to the same widths
                             ' with spaces so the column bars stay aligned.
-                            protokol.AppendFormat("|{0}|{1}|      {2}      | {3} |" & vbNewLine, "".PadLeft(RowNum.Length), "".PadLeft(fName.Length), "   ", first & errs(i)(j))
+                            protokol.AppendFormat("|{0}|{1,-39}|      {2}      | {3} |" & vbNewLine, "".PadLeft(RowNum.Length), "".PadLeft(fName.Length), "   ", first & errs(i)(j))
                         End If
                     Next
                 Next
