@@ -22,9 +22,9 @@ Partial Public Class FrmXmlDoc_UKContract
 
                 'D301 Порядковый номер ПД
                 Dim D301 As String = gv.Item("D301", i).Value.ToString
-                ' D301_INT stays 0 when D301 is empty. Later messages then read "строка с № 0",
-                ' because they quote this number rather than the grid position.
-                Dim D301_INT As Integer
+                ' D301_INT is the number quoted in the later messages. It starts as the row's
+                ' position and is replaced by D301 when that is non-empty.
+                Dim D301_INT As Integer = i + 1
                 If D301 <> "" Then
                     ' The regex rejects signs, spaces and other characters that TryParse would
                     ' accept. TryParse still catches overflow: "3000000000" matches the regex but
@@ -272,8 +272,9 @@ Partial Public Class FrmXmlDoc_UKContract
 
                 'D341 Порядковый номер ПД
                 Dim D341 As String = gv.Item("D341", i).Value.ToString
-                ' D341_INT stays 0 when D341 is empty, so later messages then read "строка с № 0".
-                Dim D341_INT As Integer
+                ' D341_INT starts as the row's position and is replaced by D341 when that is
+                ' non-empty.
+                Dim D341_INT As Integer = i + 1
                 If D341 <> "" Then
                     ' The regex rules out signs and spaces, and TryParse rules out values beyond
                     ' Integer; zero is rejected. The message uses i + 1 because no valid number is
