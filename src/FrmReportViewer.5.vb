@@ -24,7 +24,7 @@ Partial Public Class FrmReportViewer
         cmd.Parameters.AddWithValue("@RESIDENT_ID", CInt(RESIDENT_ID))
         cmd.Parameters.AddWithValue("@PS_ID", CInt(PS_ID))
         Dim qi As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmd)
-        If qi.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then BCCAS.Message.Error("Ошибка при формировании отчёта.", qi.Error, "")
+        If qi.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then BCCAS.Message.Error("Ошибка при формировании отчёта.", qi.Error, "") : Report.Dispose() : Exit Sub
         ' The table is renamed to the procedure name so the main report can bind it by table name.
         qi.DT.TableName = "PS_SELECT_PRINT"
         Report.SetDataSource(qi.DT)
@@ -34,21 +34,21 @@ Partial Public Class FrmReportViewer
         cmd_n2.Parameters.AddWithValue("@RESIDENT_ID", CInt(RESIDENT_ID))
         cmd_n2.Parameters.AddWithValue("@PS_ID", CInt(PS_ID))
         Dim qi_n2 As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmd_n2)
-        If qi_n2.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then BCCAS.Message.Error("Ошибка при формировании отчёта.", qi_n2.Error, "")
+        If qi_n2.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then BCCAS.Message.Error("Ошибка при формировании отчёта.", qi_n2.Error, "") : Report.Dispose() : Exit Sub
 
         Dim cmd_n3 As SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.CRP_VBK_KR_TRANSH", CommandType.StoredProcedure)
         cmd_n3.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
         cmd_n3.Parameters.AddWithValue("@RESIDENT_ID", CInt(RESIDENT_ID))
         cmd_n3.Parameters.AddWithValue("@PS_ID", CInt(PS_ID))
         Dim qi_n3 As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmd_n3)
-        If qi_n3.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then BCCAS.Message.Error("Ошибка при формировании отчёта.", qi_n3.Error, "")
+        If qi_n3.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then BCCAS.Message.Error("Ошибка при формировании отчёта.", qi_n3.Error, "") : Report.Dispose() : Exit Sub
 
         Dim cmd_n4 As SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.PS_PEREVOD_SELECT", CommandType.StoredProcedure)
         cmd_n4.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
         cmd_n4.Parameters.AddWithValue("@RESIDENT_ID", CInt(RESIDENT_ID))
         cmd_n4.Parameters.AddWithValue("@PS_ID", CInt(PS_ID))
         Dim qi_n4 As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmd_n4)
-        If qi_n4.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then BCCAS.Message.Error("Ошибка при формировании отчёта.", qi_n4.Error, "")
+        If qi_n4.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then BCCAS.Message.Error("Ошибка при формировании отчёта.", qi_n4.Error, "") : Report.Dispose() : Exit Sub
 
         Dim cmd_n5 As SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.PS_MOD_SELECT_PRINT_138I", CommandType.StoredProcedure)
         cmd_n5.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
@@ -57,21 +57,21 @@ Partial Public Class FrmReportViewer
         ' The same base date is the report's default printed date.
         cmd_n5.Parameters.AddWithValue("@D_CALC", Common.gBaseDate)
         Dim qi_n5 As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmd_n5)
-        If qi_n5.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then BCCAS.Message.Error("Ошибка при формировании отчёта.", qi_n5.Error, "")
+        If qi_n5.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then BCCAS.Message.Error("Ошибка при формировании отчёта.", qi_n5.Error, "") : Report.Dispose() : Exit Sub
 
         Dim cmd_n82 As SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.CRP_VBK_GRAF_VOZV_SELECT", CommandType.StoredProcedure)
         cmd_n82.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
         cmd_n82.Parameters.AddWithValue("@RESIDENT_ID", CInt(RESIDENT_ID))
         cmd_n82.Parameters.AddWithValue("@PS_ID", CInt(PS_ID))
         Dim qi_n82 As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmd_n82)
-        If qi_n82.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then BCCAS.Message.Error("Ошибка при формировании отчёта.", qi_n82.Error, "")
+        If qi_n82.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then BCCAS.Message.Error("Ошибка при формировании отчёта.", qi_n82.Error, "") : Report.Dispose() : Exit Sub
 
         Dim cmd_n85 As SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.ZAIM_SELECT", CommandType.StoredProcedure)
         cmd_n85.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
         cmd_n85.Parameters.AddWithValue("@RESIDENT_ID", CInt(RESIDENT_ID))
         cmd_n85.Parameters.AddWithValue("@PS_ID", CInt(PS_ID))
         Dim qi_n85 As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmd_n85)
-        If qi_n85.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then BCCAS.Message.Error("Ошибка при формировании отчёта.", qi_n85.Error, "")
+        If qi_n85.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then BCCAS.Message.Error("Ошибка при формировании отчёта.", qi_n85.Error, "") : Report.Dispose() : Exit Sub
 
         Dim cmd_n2part As SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.CRP_VBK_OPLATA_138", CommandType.StoredProcedure)
         cmd_n2part.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
@@ -79,7 +79,7 @@ Partial Public Class FrmReportViewer
         cmd_n2part.Parameters.AddWithValue("@PS_ID", CInt(PS_ID))
         cmd_n2part.Parameters.AddWithValue("@D_CALC", Common.gBaseDate)
         Dim qi_n2part As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmd_n2part)
-        If qi_n2part.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then BCCAS.Message.Error("Ошибка при формировании отчёта.", qi_n2part.Error, "")
+        If qi_n2part.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then BCCAS.Message.Error("Ошибка при формировании отчёта.", qi_n2part.Error, "") : Report.Dispose() : Exit Sub
 
         Dim cmd_n3part As SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.CRP_VBK_CONFIRM_138", CommandType.StoredProcedure)
         cmd_n3part.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
@@ -90,7 +90,7 @@ Partial Public Class FrmReportViewer
         ' sent at all.
         cmd_n3part.Parameters.AddWithValue("@PR_N_RAZDEL_VBK", DBNull.Value)
         Dim qi_n3part As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmd_n3part)
-        If qi_n3part.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then BCCAS.Message.Error("Ошибка при формировании отчёта.", qi_n3part.Error, "")
+        If qi_n3part.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then BCCAS.Message.Error("Ошибка при формировании отчёта.", qi_n3part.Error, "") : Report.Dispose() : Exit Sub
 
         Dim cmd_nzadol As SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.PS_ZADOL_138", CommandType.StoredProcedure)
         cmd_nzadol.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
@@ -98,7 +98,7 @@ Partial Public Class FrmReportViewer
         cmd_nzadol.Parameters.AddWithValue("@PS_ID", CInt(PS_ID))
         cmd_nzadol.Parameters.AddWithValue("@D_CALC", Common.gBaseDate)
         Dim qi_nzadol As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmd_nzadol)
-        If qi_nzadol.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then BCCAS.Message.Error("Ошибка при формировании отчёта.", qi_nzadol.Error, "")
+        If qi_nzadol.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then BCCAS.Message.Error("Ошибка при формировании отчёта.", qi_nzadol.Error, "") : Report.Dispose() : Exit Sub
 
         Dim r As ReportDocument
         ' Subreports are bound by their trimmed names. A subreport that is renamed in the report
