@@ -59,6 +59,7 @@ Partial Public Class FrmReportViewer
         Dim mDS As BCCAS.Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(mComm)
         If mDS.Status <> Security.ExecuteCommandStatus.Ok Then
             Message.Error("Ошибка при формировании отчёта.", mDS.Error)
+            oRpt.Dispose() : Exit Sub
         End If
         mDS.DT.TableName = "PS_SELECT_PRINT"
 
@@ -75,6 +76,7 @@ Partial Public Class FrmReportViewer
         Dim mDS2 As BCCAS.Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(mComm)
         If mDS2.Status <> Security.ExecuteCommandStatus.Ok Then
             Message.Error("Ошибка при формировании отчёта.", mDS2.Error)
+            oRpt.Dispose() : Exit Sub
         End If
 
         'Сведения о привлечении (предоставлении) траншей по кредитному договору № ____на сумму_______
@@ -86,6 +88,7 @@ Partial Public Class FrmReportViewer
         Dim mDS3 As BCCAS.Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(mComm)
         If mDS3.Status <> Security.ExecuteCommandStatus.Ok Then
             Message.Error("Ошибка при формировании отчёта.", mDS3.Error)
+            oRpt.Dispose() : Exit Sub
         End If
         '4. Сведения об оформлении, о переводе и закрытии паспорта сделки:
         mComm = Current.Sql.NewSqlCommand("dbo.PS_PEREVOD_SELECT", CommandType.StoredProcedure)
@@ -95,6 +98,7 @@ Partial Public Class FrmReportViewer
         Dim mDS4 As BCCAS.Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(mComm)
         If mDS4.Status <> Security.ExecuteCommandStatus.Ok Then
             Message.Error("Ошибка при формировании отчёта.", mDS4.Error)
+            oRpt.Dispose() : Exit Sub
         End If
 
         '5. Сведения о переоформлении паспорта сделки                    
@@ -108,6 +112,7 @@ Partial Public Class FrmReportViewer
         Dim mDS5 As BCCAS.Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(mComm)
         If mDS5.Status <> Security.ExecuteCommandStatus.Ok Then
             Message.Error("Ошибка при формировании отчёта.", mDS5.Error)
+            oRpt.Dispose() : Exit Sub
         End If
 
         '6. График возврата кредита и уплаты процентов по кредитному договору:    
@@ -120,6 +125,7 @@ Partial Public Class FrmReportViewer
         Dim mDS6 As BCCAS.Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(mComm)
         If mDS6.Status <> Security.ExecuteCommandStatus.Ok Then
             Message.Error("Ошибка при формировании отчёта.", mDS6.Error)
+            oRpt.Dispose() : Exit Sub
         End If
         '7. Сведения  о погашении  займа (кредита) в иностранной валюте по кредитному договору:
 
@@ -130,6 +136,7 @@ Partial Public Class FrmReportViewer
         Dim DH8_2 As BCCAS.Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(mComm)
         If DH8_2.Status <> Security.ExecuteCommandStatus.Ok Then
             Message.Error("Ошибка при формировании отчёта.", DH8_2.Error)
+            oRpt.Dispose() : Exit Sub
         End If
         '8. Сведения об исполнении обязательств перед нерезидентом:
         mComm = Current.Sql.NewSqlCommand("dbo.CRP_VBK_OPLATA_138", CommandType.StoredProcedure)
@@ -140,6 +147,7 @@ Partial Public Class FrmReportViewer
         Dim mDS8 As BCCAS.Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(mComm)
         If mDS8.Status <> Security.ExecuteCommandStatus.Ok Then
             Message.Error("Ошибка при формировании отчёта.", mDS8.Error)
+            oRpt.Dispose() : Exit Sub
         End If
 
         ' -----  конец сборки отчета на основании изменения информации
@@ -158,6 +166,7 @@ Partial Public Class FrmReportViewer
 
         If mDS9.Status <> Security.ExecuteCommandStatus.Ok Then
             Message.Error("Ошибка при формировании отчёта.", mDS9.Error)
+            oRpt.Dispose() : Exit Sub
         End If
 
 
@@ -171,6 +180,7 @@ Partial Public Class FrmReportViewer
 
         If mDS10.Status <> Security.ExecuteCommandStatus.Ok Then
             Message.Error("Ошибка при формировании отчёта.", mDS10.Error)
+            oRpt.Dispose() : Exit Sub
         End If
 
         '   Присоединение подотчётов
