@@ -42,6 +42,7 @@ Partial Public Class FrmReportViewer
         Dim info1 As ExecuteQueryInfo = Sql.ExecuteQuery(SelectCommand1)
         If info1.Status <> ExecuteCommandStatus.OK Then
             Message.Error("Ошибка при формировании отчёта.", info1.Error, "")
+            rpt181I_6062.Dispose() : Exit Sub
         End If
         ' Only the main report's table is renamed, to the procedure name, before binding. The
         ' subreport tables keep whatever name the query gave them.
@@ -60,6 +61,7 @@ Partial Public Class FrmReportViewer
         Dim info3 As ExecuteQueryInfo = Sql.ExecuteQuery(SelectCommand2)
         If info3.Status <> ExecuteCommandStatus.OK Then
             Message.Error("Ошибка при формировании отчёта.", info3.Error, "")
+            rpt181I_6062.Dispose() : Exit Sub
         End If
         '999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999
         'таблица4
@@ -73,6 +75,7 @@ Partial Public Class FrmReportViewer
         Dim info4 As ExecuteQueryInfo = Sql.ExecuteQuery(SelectCommand4)
         If info4.Status <> ExecuteCommandStatus.OK Then
             Message.Error("Ошибка при формировании отчёта.", info4.Error, "")
+            rpt181I_6062.Dispose() : Exit Sub
         End If
         '999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999
         'таблица5
@@ -87,6 +90,7 @@ Partial Public Class FrmReportViewer
         Dim info5 As ExecuteQueryInfo = Sql.ExecuteQuery(SelectCommand5)
         If info5.Status <> ExecuteCommandStatus.OK Then
             Message.Error("Ошибка при формировании отчёта.", info5.Error, "")
+            rpt181I_6062.Dispose() : Exit Sub
         End If
         '999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999
         'таблица8
@@ -98,6 +102,7 @@ Partial Public Class FrmReportViewer
         Dim info8 As ExecuteQueryInfo = Sql.ExecuteQuery(SelectCommand8)
         If info8.Status <> ExecuteCommandStatus.OK Then
             Message.Error("Ошибка при формировании отчёта.", info8.Error, "")
+            rpt181I_6062.Dispose() : Exit Sub
         End If
         '999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999
         ' заполняем таблицуРаздел II
@@ -109,6 +114,7 @@ Partial Public Class FrmReportViewer
         Dim info30 As ExecuteQueryInfo = Sql.ExecuteQuery(SelectCommand30)
         If info30.Status <> ExecuteCommandStatus.OK Then
             Message.Error("Ошибка при формировании отчёта.", info30.Error, "")
+            rpt181I_6062.Dispose() : Exit Sub
         End If
         '999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999
         'Раздел III.I.
@@ -123,6 +129,7 @@ Partial Public Class FrmReportViewer
         Dim info31 As ExecuteQueryInfo = Sql.ExecuteQuery(SelectCommand31)
         If info31.Status <> ExecuteCommandStatus.OK Then
             Message.Error("Ошибка при формировании отчёта.", info31.Error, "")
+            rpt181I_6062.Dispose() : Exit Sub
         End If
         'Раздел III.II.
         Dim SelectCommand32 As SqlClient.SqlCommand = Current.Sql.NewSqlCommand("dbo.CRP_VBK_CONFIRM_138", CommandType.StoredProcedure)
@@ -134,6 +141,7 @@ Partial Public Class FrmReportViewer
         Dim info32 As ExecuteQueryInfo = Sql.ExecuteQuery(SelectCommand32)
         If info32.Status <> ExecuteCommandStatus.OK Then
             Message.Error("Ошибка при формировании отчёта.", info32.Error, "")
+            rpt181I_6062.Dispose() : Exit Sub
         End If
         '999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999
         'Раздел IV.I.
@@ -145,6 +153,7 @@ Partial Public Class FrmReportViewer
         Dim info17 As ExecuteQueryInfo = Sql.ExecuteQuery(SelectCommand17)
         If info17.Status <> ExecuteCommandStatus.OK Then
             Message.Error("Ошибка при формировании отчёта.", info17.Error, "")
+            rpt181I_6062.Dispose() : Exit Sub
         End If
         '999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999
         'Раздел IV.II.
@@ -156,6 +165,7 @@ Partial Public Class FrmReportViewer
         Dim info18 As ExecuteQueryInfo = Sql.ExecuteQuery(SelectCommand18)
         If info18.Status <> ExecuteCommandStatus.OK Then
             Message.Error("Ошибка при формировании отчёта.", info18.Error, "")
+            rpt181I_6062.Dispose() : Exit Sub
         End If
         '
         'Раздел V.
@@ -167,6 +177,7 @@ Partial Public Class FrmReportViewer
         Dim info9 As ExecuteQueryInfo = Sql.ExecuteQuery(SelectCommand9)
         If info9.Status <> ExecuteCommandStatus.OK Then
             Message.Error("Ошибка при формировании отчёта.", info9.Error, "")
+            rpt181I_6062.Dispose() : Exit Sub
         End If
         '999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999999
         Dim subReport As CrystalDecisions.CrystalReports.Engine.ReportDocument
