@@ -29,10 +29,11 @@ Partial Public Class FrmReportViewer
         SqlCmd_PS.Parameters.AddWithValue("@RESIDENT_ID", CInt(RESIDENT_ID))
         SqlCmd_PS.Parameters.AddWithValue("@PS_ID", CInt(PS_ID))
         dr_PS = BCCAS.Security.Sql.ExecuteQuery(SqlCmd_PS)
-        ' A failed query only shows a message. The method carries on with the remaining queries
-        ' and the binding below.
+        ' A failed query shows a message, and the method then disposes the report and stops
+        ' without binding or printing anything.
         If dr_PS.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", dr_PS.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         ' The table is given the procedure name before it is bound to the main report.
         dr_PS.DT.TableName = "PS_SELECT_PRINT"
@@ -47,6 +48,7 @@ Partial Public Class FrmReportViewer
         dr_IN_PART = BCCAS.Security.Sql.ExecuteQuery(SqlCmd_IN_PART)
         If dr_IN_PART.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", dr_IN_PART.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         '--------------------------------------------------------------------------
         Dim SqlCmd_VBK_KR_TR As SqlClient.SqlCommand
@@ -59,6 +61,7 @@ Partial Public Class FrmReportViewer
         dr_VBK_KR_TR = BCCAS.Security.Sql.ExecuteQuery(SqlCmd_VBK_KR_TR)
         If dr_VBK_KR_TR.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", dr_VBK_KR_TR.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         '---------------------------------------------------------------------------
         Dim SqlCmd_PS_Per As SqlClient.SqlCommand
@@ -71,6 +74,7 @@ Partial Public Class FrmReportViewer
         dr_PS_Per = BCCAS.Security.Sql.ExecuteQuery(SqlCmd_PS_Per)
         If dr_PS_Per.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", dr_PS_Per.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         '---------------------------------------------------------
         Dim SqlCmd_PS_Mod As SqlClient.SqlCommand
@@ -85,6 +89,7 @@ Partial Public Class FrmReportViewer
         dr_PS_Mod = BCCAS.Security.Sql.ExecuteQuery(SqlCmd_PS_Mod)
         If dr_PS_Mod.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", dr_PS_Mod.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         '-----------------------------------
         Dim SqlCmd_COLL As SqlClient.SqlCommand
@@ -96,6 +101,7 @@ Partial Public Class FrmReportViewer
         dr_COLL = BCCAS.Security.Sql.ExecuteQuery(SqlCmd_COLL)
         If dr_COLL.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", dr_COLL.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         '-------------------------------------
         Dim SqlCmd_ACTS1 As SqlClient.SqlCommand
@@ -107,6 +113,7 @@ Partial Public Class FrmReportViewer
         dr_ACTS1 = BCCAS.Security.Sql.ExecuteQuery(SqlCmd_ACTS1)
         If dr_ACTS1.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", dr_ACTS1.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         '-------------------------------------
         Dim SqlCmd_PS_I As SqlClient.SqlCommand
@@ -120,6 +127,7 @@ Partial Public Class FrmReportViewer
         dr_PS_I = BCCAS.Security.Sql.ExecuteQuery(SqlCmd_PS_I)
         If dr_PS_I.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", dr_PS_I.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         '-------------------------------------
         Dim SqlCmd_Oplata_138 As SqlClient.SqlCommand
@@ -132,6 +140,7 @@ Partial Public Class FrmReportViewer
         dr_Oplata_138 = BCCAS.Security.Sql.ExecuteQuery(SqlCmd_Oplata_138)
         If dr_Oplata_138.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", dr_Oplata_138.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         '-------------------------------------
         Dim SqlCmd_CONFIRM_138 As SqlClient.SqlCommand
@@ -146,6 +155,7 @@ Partial Public Class FrmReportViewer
         dr_CONFIRM_138 = BCCAS.Security.Sql.ExecuteQuery(SqlCmd_CONFIRM_138)
         If dr_CONFIRM_138.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", dr_CONFIRM_138.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         '-------------------------------------
         Dim SqlCmd_ZADOL_138 As SqlClient.SqlCommand
@@ -158,6 +168,7 @@ Partial Public Class FrmReportViewer
         dr_ZADOL_138 = BCCAS.Security.Sql.ExecuteQuery(SqlCmd_ZADOL_138)
         If dr_ZADOL_138.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", dr_ZADOL_138.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         '-------------------------------------
         '--------------------------------------------------------
@@ -171,6 +182,7 @@ Partial Public Class FrmReportViewer
         drViolations_I = BCCAS.Security.Sql.ExecuteQuery(SqlCmdViolations_I)
         If drViolations_I.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", drViolations_I.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         '--------------------------------------------------------------------------------------------------
         Dim SqlCmdViolations_II As SqlClient.SqlCommand
@@ -183,6 +195,7 @@ Partial Public Class FrmReportViewer
         drViolations_II = BCCAS.Security.Sql.ExecuteQuery(SqlCmdViolations_II)
         If drViolations_II.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", drViolations_II.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         '----------------------------------------------------------------------------------------
         Dim SqlCmdUK_THIRD_PARTY As SqlClient.SqlCommand
@@ -194,6 +207,7 @@ Partial Public Class FrmReportViewer
         drUK_THIRD_PARTY = BCCAS.Security.Sql.ExecuteQuery(SqlCmdUK_THIRD_PARTY)
         If drUK_THIRD_PARTY.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", drUK_THIRD_PARTY.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         '----------------------------------------------------------------------------------------
         For Each Report1 As CrystalDecisions.CrystalReports.Engine.ReportDocument In Report.Subreports
@@ -308,7 +322,8 @@ Partial Public Class FrmReportViewer
         Select Case TypePrint
             Case 0
                 ' The report is not disposed here, because the shared viewer keeps using it as its
-                ' source.
+                ' source. The report it replaces is disposed first.
+                If TypeOf Viewer.ReportSource Is CrystalDecisions.CrystalReports.Engine.ReportDocument Then CType(Viewer.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument).Dispose()
                 Viewer.ReportSource = Report
             Case 1
                 ' Printing is collated and covers pages 1 to 9999, so any page past 9999 is not
