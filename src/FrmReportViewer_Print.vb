@@ -21,7 +21,7 @@ Partial Public Class FrmReportViewer
         cmd_Base.Parameters.AddWithValue("@RESIDENT_ID", CInt(RESIDENT_ID))
         cmd_Base.Parameters.AddWithValue("@PS_ID", CInt(PS_ID))
         Dim q_Base As ExecuteQueryInfo = Sql.ExecuteQuery(cmd_Base)
-        If q_Base.Status <> 0 Then BCCAS.Message.Error("Ошибка при формировании отчёта.", q_Base.Error, "")
+        If q_Base.Status <> 0 Then BCCAS.Message.Error("Ошибка при формировании отчёта.", q_Base.Error, "") : Rpt.Dispose() : Exit Sub
         q_Base.DT.TableName = "PS_SELECT_PRINT"
         Rpt.SetDataSource(q_Base.DT)
         '2
@@ -30,14 +30,14 @@ Partial Public Class FrmReportViewer
         cmd_2.Parameters.AddWithValue("@RESIDENT_ID", CInt(RESIDENT_ID))
         cmd_2.Parameters.AddWithValue("@PS_ID", CInt(PS_ID))
         Dim q_2 As ExecuteQueryInfo = Sql.ExecuteQuery(cmd_2)
-        If q_2.Status <> 0 Then BCCAS.Message.Error("Ошибка при формировании отчёта.", q_2.Error, "")
+        If q_2.Status <> 0 Then BCCAS.Message.Error("Ошибка при формировании отчёта.", q_2.Error, "") : Rpt.Dispose() : Exit Sub
         '4
         Dim cmd_4 As SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.PS_PEREVOD_SELECT", CommandType.StoredProcedure)
         cmd_4.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
         cmd_4.Parameters.AddWithValue("@RESIDENT_ID", CInt(RESIDENT_ID))
         cmd_4.Parameters.AddWithValue("@PS_ID", CInt(PS_ID))
         Dim q_4 As ExecuteQueryInfo = Sql.ExecuteQuery(cmd_4)
-        If q_4.Status <> 0 Then BCCAS.Message.Error("Ошибка при формировании отчёта.", q_4.Error, "")
+        If q_4.Status <> 0 Then BCCAS.Message.Error("Ошибка при формировании отчёта.", q_4.Error, "") : Rpt.Dispose() : Exit Sub
         '5
         Dim cmd_5 As SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.PS_MOD_SELECT_PRINT_138I", CommandType.StoredProcedure)
         cmd_5.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
@@ -45,14 +45,14 @@ Partial Public Class FrmReportViewer
         cmd_5.Parameters.AddWithValue("@PS_ID", CInt(PS_ID))
         cmd_5.Parameters.AddWithValue("@D_CALC", gBaseDate)
         Dim q_5 As ExecuteQueryInfo = Sql.ExecuteQuery(cmd_5)
-        If q_5.Status <> 0 Then BCCAS.Message.Error("Ошибка при формировании отчёта.", q_5.Error, "")
+        If q_5.Status <> 0 Then BCCAS.Message.Error("Ошибка при формировании отчёта.", q_5.Error, "") : Rpt.Dispose() : Exit Sub
         '8
         Dim cmd_8 As SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.PS_SELECT_PRINT", CommandType.StoredProcedure)
         cmd_8.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
         cmd_8.Parameters.AddWithValue("@RESIDENT_ID", CInt(RESIDENT_ID))
         cmd_8.Parameters.AddWithValue("@PS_ID", CInt(PS_ID))
         Dim q_8 As ExecuteQueryInfo = Sql.ExecuteQuery(cmd_8)
-        If q_8.Status <> 0 Then BCCAS.Message.Error("Ошибка при формировании отчёта.", q_8.Error, "")
+        If q_8.Status <> 0 Then BCCAS.Message.Error("Ошибка при формировании отчёта.", q_8.Error, "") : Rpt.Dispose() : Exit Sub
         'Раздел II.
         Dim cmd_2R As SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.CRP_VBK_OPLATA_138", CommandType.StoredProcedure)
         cmd_2R.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
@@ -60,7 +60,7 @@ Partial Public Class FrmReportViewer
         cmd_2R.Parameters.AddWithValue("@PS_ID", CInt(PS_ID))
         cmd_2R.Parameters.AddWithValue("@D_CALC", gBaseDate)
         Dim q_2R As ExecuteQueryInfo = Sql.ExecuteQuery(cmd_2R)
-        If q_2R.Status <> 0 Then BCCAS.Message.Error("Ошибка при формировании отчёта.", q_2R.Error, "")
+        If q_2R.Status <> 0 Then BCCAS.Message.Error("Ошибка при формировании отчёта.", q_2R.Error, "") : Rpt.Dispose() : Exit Sub
         'Раздел III.I
         Dim cmd_3RI As SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.CRP_VBK_CONFIRM_138", CommandType.StoredProcedure)
         cmd_3RI.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
@@ -71,7 +71,7 @@ Partial Public Class FrmReportViewer
         cmd_3RI.Parameters.AddWithValue("@PR_N_RAZDEL_VBK", "1")
         cmd_3RI.Parameters.AddWithValue("@D_CALC", gBaseDate)
         Dim q_3RI As ExecuteQueryInfo = Sql.ExecuteQuery(cmd_3RI)
-        If q_3RI.Status <> 0 Then BCCAS.Message.Error("Ошибка при формировании отчёта.", q_3RI.Error, "")
+        If q_3RI.Status <> 0 Then BCCAS.Message.Error("Ошибка при формировании отчёта.", q_3RI.Error, "") : Rpt.Dispose() : Exit Sub
         'Раздел III.II
         Dim cmd_3RII As SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.CRP_VBK_CONFIRM_138", CommandType.StoredProcedure)
         cmd_3RII.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
@@ -80,7 +80,7 @@ Partial Public Class FrmReportViewer
         cmd_3RII.Parameters.AddWithValue("@PR_N_RAZDEL_VBK", "2")
         cmd_3RII.Parameters.AddWithValue("@D_CALC", gBaseDate)
         Dim q_3RII As ExecuteQueryInfo = Sql.ExecuteQuery(cmd_3RII)
-        If q_3RII.Status <> 0 Then BCCAS.Message.Error("Ошибка при формировании отчёта.", q_3RII.Error, "")
+        If q_3RII.Status <> 0 Then BCCAS.Message.Error("Ошибка при формировании отчёта.", q_3RII.Error, "") : Rpt.Dispose() : Exit Sub
         'Раздел IV.I
         Dim cmd_4RI As SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.VIOLATIONS_VBK_IV_I_SELECT", CommandType.StoredProcedure)
         cmd_4RI.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
@@ -88,7 +88,7 @@ Partial Public Class FrmReportViewer
         cmd_4RI.Parameters.AddWithValue("@PS_ID", CInt(PS_ID))
         cmd_4RI.Parameters.AddWithValue("@D_CALC", gBaseDate)
         Dim q_4RI As ExecuteQueryInfo = Sql.ExecuteQuery(cmd_4RI)
-        If q_4RI.Status <> 0 Then BCCAS.Message.Error("Ошибка при формировании отчёта.", q_4RI.Error, "")
+        If q_4RI.Status <> 0 Then BCCAS.Message.Error("Ошибка при формировании отчёта.", q_4RI.Error, "") : Rpt.Dispose() : Exit Sub
         'Раздел IV.II
         Dim cmd_4RII As SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.VIOLATIONS_VBK_IV_II_SELECT", CommandType.StoredProcedure)
         cmd_4RII.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
@@ -96,7 +96,7 @@ Partial Public Class FrmReportViewer
         cmd_4RII.Parameters.AddWithValue("@PS_ID", CInt(PS_ID))
         cmd_4RII.Parameters.AddWithValue("@D_CALC", gBaseDate)
         Dim q_4RII As ExecuteQueryInfo = Sql.ExecuteQuery(cmd_4RII)
-        If q_4RII.Status <> 0 Then BCCAS.Message.Error("Ошибка при формировании отчёта.", q_4RII.Error, "")
+        If q_4RII.Status <> 0 Then BCCAS.Message.Error("Ошибка при формировании отчёта.", q_4RII.Error, "") : Rpt.Dispose() : Exit Sub
         'Раздел V.
         Dim cmd_5R As SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.PS_SALDO_138", CommandType.StoredProcedure)
         cmd_5R.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
@@ -104,7 +104,7 @@ Partial Public Class FrmReportViewer
         cmd_5R.Parameters.AddWithValue("@PS_ID", CInt(PS_ID))
         cmd_5R.Parameters.AddWithValue("@D_CALC", gBaseDate)
         Dim q_5R As ExecuteQueryInfo = Sql.ExecuteQuery(cmd_5R)
-        If q_5R.Status <> 0 Then BCCAS.Message.Error("Ошибка при формировании отчёта.", q_5R.Error, "")
+        If q_5R.Status <> 0 Then BCCAS.Message.Error("Ошибка при формировании отчёта.", q_5R.Error, "") : Rpt.Dispose() : Exit Sub
         'Заполняем подотчеты
         For Each subRep As CrystalDecisions.CrystalReports.Engine.ReportDocument In Rpt.Subreports
             ' Names are compared after Trim and must match the subreport names exactly, including
