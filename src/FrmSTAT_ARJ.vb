@@ -933,13 +933,13 @@ Public Class FrmSTAT_ARJ
             Try
                 ' Receipts are read here with code page 1251, while the code check reads them with
                 ' Encoding.Default.
-                Dim objSR As IO.StreamReader = New IO.StreamReader(strFullFileName, System.Text.Encoding.GetEncoding(1251))
                 Dim str As String
-                str = objSR.ReadToEnd()
+                Using objSR As IO.StreamReader = New IO.StreamReader(strFullFileName, System.Text.Encoding.GetEncoding(1251))
+                    str = objSR.ReadToEnd()
+                End Using
 
                 Dim d As New FrmShow(str, Me.Name, "")
                 d.ShowDialog()
-                objSR.Close()
 
             Catch exp As Exception
                 MsgError("Ошибка чтения информации из файла " & strFullFileName & vbCrLf &
