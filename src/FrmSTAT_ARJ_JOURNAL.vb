@@ -505,7 +505,7 @@ Public Class FrmSTAT_ARJ_JOURNAL
         If e.KeyCode = Keys.Enter Then
             e.Handled = True
             If cmbSTATUS.Enabled Then
-                cmbSTATUS.Focus()
+                Me.SelectNextControl(CType(sender, Control), True, True, True, True)
             Else
                 tbNUM_F_BEG.Focus()
 

@@ -429,7 +429,7 @@ Public Class Jobs14_FtsTests
         Dim notice = "UV" & arj & ".xml"
         File.WriteAllText(Path.Combine(uvDir, notice), "Архивный файл " & arj & ".arj" & vbCrLf & "Результат: принят" & vbCrLf, Text.Encoding.GetEncoding(1251))
         Dim noticeBytes = File.ReadAllBytes(Path.Combine(uvDir, notice))
-        Dim shown As String = Nothing, receipts = NewFolder("kvit_"), listed As New List(Of String)
+        Dim shown As String = Nothing, receipts = NewFolder("kvit_"), listed As New List(Of String), statusFocus As New List(Of Boolean)
         ' The receipt refusing an FTS archive that Приём ЭС kept, listed in this archive by «Формирование архивных файлов»;
         ' another kept receipt, in no list of it.
         Dim kvit = "ERESSF_1000_0000_" & (Date.Now.Ticks Mod 900000000000L + 100000000000L).ToString() & ".xml"
@@ -449,6 +449,11 @@ Public Class Jobs14_FtsTests
                 End Sub).Answer(Of FrmSTAT_ARJ_JOURNAL)(
                 Sub(f)
                     shown = CStr(f.GridDoc.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("FILE_ID").Value) = id).Cells("PR_KVITOK").FormattedValue)
+                    ' Enter in the status list moves on to the next field, as in the others.
+                    f.cmbSTATUS.Focus()
+                    statusFocus.Add(f.cmbSTATUS.Focused)
+                    GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.cmbSTATUS, {New KeyEventArgs(Keys.Enter)})
+                    statusFocus.Add(f.cmbSTATUS.Focused)
                     ' «Повторная отправка»: the archive, chosen in its list of the bank's archives, is offered to have its receipts
                     ' restored into the receipts folder.
                     f.GridDoc.CurrentCell = f.GridDoc.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("FILE_ID").Value) = id).Cells("ARJFILENAME")
@@ -470,6 +475,7 @@ Public Class Jobs14_FtsTests
             Common.gPathFromFTS_347PP_UVED = kept
         End Try
         Assert.Equal("1", shown)
+        Assert.Equal({True, False}, statusFocus.ToArray())
         Assert.Equal(notice, CStr(Rows(db.ConnectionString(), "STAT_ARJ_BANK_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("FILE_ID").ToString() = CStr(id))("KVIT_FILENAME")))
         Assert.Equal(noticeBytes, CType(Rows(db.ConnectionString(), "STAT_ARJ_BANK_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("FILE_ID").ToString() = CStr(id))("KVIT"), Byte()))
         ' «Да» restores the archive's receipt into the receipts folder, byte for byte, and the grid lists it.
