@@ -391,18 +391,19 @@ Node_Exit:
             Exit Function
         End If
 
-        Dim f As New FileStream(sPathToKVITOK.Trim, FileMode.OpenOrCreate, FileAccess.Read)
-        ' VB array bounds are inclusive, so the bound is Length - 1 and a 1000-byte file gives a
-        ' 1000-byte buffer, sent in @KVIT.
-        ReDim fl(CType(f.Length, Integer) - 1)
+        Dim f As FileStream = Nothing
         Try
+            f = New FileStream(sPathToKVITOK.Trim, FileMode.OpenOrCreate, FileAccess.Read)
+            ' VB array bounds are inclusive, so the bound is Length - 1 and a 1000-byte file gives a
+            ' 1000-byte buffer, sent in @KVIT.
+            ReDim fl(CType(f.Length, Integer) - 1)
             f.Read(fl, 0, f.Length)
-        Catch Ex As System.IO.IOException
+        Catch Ex As Exception
             fl = Nothing
-            MsgBox("Ошибка при чтении файла с уведомлением из ФТС:" + vbNewLine + sPathToKVITOK.Trim + vbNewLine + Ex.Message + vbNewLine + Ex.Source.ToString, MsgBoxStyle.Exclamation, "Чтение файла с уведомлением из ФТС.")
+            MsgBox("Ошибка при чтении файла с уведомлением из ФТС:" + vbNewLine + sPathToKVITOK.Trim + vbNewLine + Ex.Message + vbNewLine + Ex.Source, MsgBoxStyle.Exclamation, "Чтение файла с уведомлением из ФТС.")
             Exit Function
         Finally
-            f.Close()
+            If f IsNot Nothing Then f.Close()
         End Try
 
         Try

@@ -484,6 +484,36 @@ Public Class Jobs14_FtsTests
         Assert.Equal({kvit}, listed.ToArray())
     End Sub
 
+    ' 14.8: a notice another program holds open is reported as unreadable and the run goes on to its summary.
+    <Fact>
+    Public Sub StatArchiveNotices_ReportANoticeHeldOpenElsewhere()
+        ReadBCCASSET()
+        Dim uvDir = NewFolder("uved_")
+        Dim arj = "KESSF_1000_0000_" & Date.Today.ToString("yyyyMMdd") & "_" & (Date.Now.Ticks Mod 900 + 100)
+        Insert(db.ConnectionString(), "STAT_ARJ_BANK_INSERT", "@STAT_ARJ_BANK_ID", "@ARJFILENAME", arj & ".arj", "@NUM_F", 1, "@DATE_F", Date.Today, "@STATUS_CHECK", 0)
+        Dim notice = Path.Combine(uvDir, "UV" & arj & ".xml")
+        File.WriteAllText(notice, "Архивный файл " & arj & ".arj" & vbCrLf & "Результат: принят" & vbCrLf, Text.Encoding.GetEncoding(1251))
+        Dim main = MainWindow()
+        Dim kept = Common.gPathFromFTS_347PP_UVED
+        Common.gPathFromFTS_347PP_UVED = uvDir
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmSTAT_ARJ_KVITOK)(
+                Sub(f)
+                    f.GridDoc.ChooseAllRows(True)
+                    Using held As New FileStream(notice, FileMode.Open, FileAccess.ReadWrite, FileShare.None)
+                        f.btnSaveKvitok.PerformClick()
+                    End Using
+                End Sub)
+                Run(main, "MnuFrmSTAT_ARJ_KVITOK_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Ошибка при чтении файла с уведомлением из ФТС"))
+                Assert.Contains(answers.Texts, Function(t) t.Contains("успешно обработано 0 из 1"))
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathFromFTS_347PP_UVED = kept
+        End Try
+    End Sub
+
     ' 14.7 Формирование архивных файлов (347-П): the form opens with the archive's number of the day, the next after the
     ' bank's archives of that day.
     <Fact>
