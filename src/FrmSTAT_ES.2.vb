@@ -225,7 +225,7 @@ Partial Public Class FrmSTAT_ES
                             Convert.ToInt64(sREGNUM.Substring(pos1 + 1, 6))
                         Catch ex As Exception
                             ReDim Preserve arError(arError.Length)
-                            arError(arError.Length - 1) = 2
+                            arError(arError.Length - 1) = 24
                         End Try
                     End If
                 End If
@@ -770,6 +770,9 @@ Partial Public Class FrmSTAT_ES
                         Next
                     End With
                 End If
+                Catch ex As Exception
+                    MsgError("Ошибка при добавлении записей в таблицу STAT_G10. Обработка файла " & sNFILE_ESSF & Chr(13) & Chr(10) & ex.ToString, Me.Text)
+                    strBAD = strBAD & " " & "".PadLeft(iKolvoPribel) & " I Ошибка при добавлении записей в таблицу STAT_G10." & Chr(13) & Chr(10)
                 Finally
                 cmd.Connection.Close()
                 End Try

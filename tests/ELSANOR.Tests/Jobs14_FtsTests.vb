@@ -247,6 +247,44 @@ Public Class Jobs14_FtsTests
         Assert.Equal("840 500,00 840 500,00", shown)
     End Sub
 
+    ' 14.7: a form whose registration number has letters in its date part is refused under that number's own code
+    ' (24, as 25-27 are the cancelled number's), not the code of a missing closing tag (2).
+    <Fact>
+    Public Sub StatEs_RefusesABadRegistrationNumberUnderItsOwnCode()
+        ReadBCCASSET()
+        Dim esDir = NewFolder("essf_"), kvitDir = NewFolder("kvit_"), protocols = NewFolder("prot_")
+        Dim nPc As String
+        Using jobs As New DocumentJobs(db)
+            nPc = CStr(jobs.Rows("PS_SELECT_BY_ID", "@PS_ID", jobs.RegisterUK()).Rows(0)("N_PS"))
+        End Using
+        Dim made = StatEs(esDir, CLng(Date.Now.Ticks Mod 1000000000L) * 10 + 5, "1000", nPc), day = Date.Today.AddDays(-3).ToString("ddMMyy")
+        Dim es = made.Replace("10702070_" & day & "_", "10702070_12AB56_")
+        File.WriteAllText(Path.Combine(esDir, es), File.ReadAllText(Path.Combine(esDir, made), Text.Encoding.Default).Replace(made, es).Replace("10702070/" & day & "/", "10702070/12AB56/"), Text.Encoding.Default)
+        File.Delete(Path.Combine(esDir, made))
+        Dim main = MainWindow()
+        Dim kept = {Common.gPathFromFTS_347PP_EM, Common.gPathToFTS_347PP_KVIT, Common.gPathProtokol}
+        Common.gPathFromFTS_347PP_EM = esDir
+        Common.gPathToFTS_347PP_KVIT = kvitDir
+        Common.gPathProtokol = protocols
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmSTAT_ES)(
+                Sub(f)
+                    f.GridDoc.ChooseAllRows(True)
+                    f.cmbFIO.Text = "Петрова"
+                    f.btnSaveES.PerformClick()
+                End Sub)
+                Run(main, "MnuSTAT_ES_Click")
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathFromFTS_347PP_EM = kept(0)
+            Common.gPathToFTS_347PP_KVIT = kept(1)
+            Common.gPathProtokol = kept(2)
+        End Try
+        Dim row = Rows(db.ConnectionString(), "STAT_ARJ_FTS_DETAILS_SELECT").Rows.Cast(Of DataRow).Single(Function(r) r("NFILE_ESSF").ToString() = es)
+        Assert.Equal({"24"}, Rows(db.ConnectionString(), "STAT_ES_ERROR_SELECT", "@STAT_ARJ_FTS_DETAILS_ID", row("STAT_ARJ_FTS_DETAILS_ID")).Rows.Cast(Of DataRow).Select(Function(r) r("KOD").ToString()).ToArray())
+    End Sub
+
     ''' <summary>
     ''' The list of corrective declarations (or statistical forms) the menu opens, for the client and UK chosen, shown
     ''' in the window; what the report viewer shows.
