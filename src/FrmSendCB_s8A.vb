@@ -545,7 +545,10 @@ Public Class FrmSendCB_s8A
 
         ' Запись в файл протокола общей информации
         errValue = MakeTitleProtokol(strNameFileProtokol, NFileProtokol, ReportYear, cmbMonth.Text, ReportDekade)
-        If errValue <> 0 Then Exit Sub
+        If errValue <> 0 Then
+            FileClose(NFileProtokol)
+            Exit Sub
+        End If
         Windows.Forms.Cursor.Current = Windows.Forms.Cursors.WaitCursor
 
         gbGauge.Text = "Индикатор состояния процесса ... Определение списка УК"
@@ -553,6 +556,7 @@ Public Class FrmSendCB_s8A
 
         Dim table_ps As DataTable = ReadPSForReport(ReportYear, ReportMonth, ReportDekade, False)
         If table_ps Is Nothing Then
+            FileClose(NFileProtokol)
             gbGauge.Text = "Индикатор состояния процесса "
             gbGauge.Refresh()
 
@@ -577,6 +581,9 @@ Public Class FrmSendCB_s8A
 
         NumberDataSet = 0
 
+        ' The report button stays disabled while DoEvents runs inside the loop.
+        btnReport.Enabled = False
+        Try
         For Each row As DataRow In table_ps.Rows
             NumberDataSet = NumberDataSet + 1
             progressReport.Value = NumberDataSet
@@ -633,6 +640,9 @@ Public Class FrmSendCB_s8A
                 countErrorXMLFiles = countErrorXMLFiles + 1
             End If
         Next
+        Finally
+            btnReport.Enabled = True
+        End Try
         progressReport.Value = 0
         gbGauge.Text = "Индикатор состояния процесса "
         gbGauge.Refresh()
