@@ -92,6 +92,7 @@ Partial Public Class FrmReportViewer
         di = Sql.ExecuteQuery(sCmd)
         If (di.Status <> ExecuteCommandStatus.Success) Then
             Message.Error("Ошибка при формировании отчёта.", di.Error)
+            oRpt.Dispose() : Exit Sub
         End If
         ' The table is named so the report can match it to its table in the report definition.
         di.DT.TableName = "PS_SELECT_PRINT"
@@ -107,6 +108,7 @@ Partial Public Class FrmReportViewer
         di = Sql.ExecuteQuery(sCmd)
         If (di.Status <> ExecuteCommandStatus.Success) Then
             Message.Error("Ошибка при формировании отчёта.", di.Error)
+            oRpt.Dispose() : Exit Sub
         End If
         di.DT.TableName = "IN_PART_SELECT_BY_PS"
         dt = di.DT : di.DS.Tables.Remove(dt) : ds.Tables.Add(dt)
@@ -126,6 +128,7 @@ Partial Public Class FrmReportViewer
         Dim diRemish As ExecuteQueryInfo = Sql.ExecuteQuery(sCmd)
         If (diRemish.Status <> ExecuteCommandStatus.Success) Then
             Message.Error("Ошибка при формировании отчёта.", diRemish.Error)
+            oRpt.Dispose() : Exit Sub
         End If
         '3 РАЗДЕЛ 
         '-----------------------------------------------------
@@ -138,6 +141,7 @@ Partial Public Class FrmReportViewer
         Dim diRemish3 As ExecuteQueryInfo = Sql.ExecuteQuery(sCmd)
         If (diRemish3.Status <> ExecuteCommandStatus.Success) Then
             Message.Error("Ошибка при формировании отчёта.", diRemish3.Error)
+            oRpt.Dispose() : Exit Sub
         End If
 
 
@@ -149,6 +153,7 @@ Partial Public Class FrmReportViewer
         Dim diTranshs As ExecuteQueryInfo = Sql.ExecuteQuery(sCmd)
         If (diTranshs.Status <> ExecuteCommandStatus.Success) Then
             Message.Error("Ошибка при формировании отчёта.", diTranshs.Error)
+            oRpt.Dispose() : Exit Sub
         End If
 
 
@@ -163,6 +168,7 @@ Partial Public Class FrmReportViewer
         Dim diooplata As ExecuteQueryInfo = Sql.ExecuteQuery(sCmd)
         If (diooplata.Status <> ExecuteCommandStatus.Success) Then
             Message.Error("Ошибка при формировании отчёта.", diooplata.Error)
+            oRpt.Dispose() : Exit Sub
         End If
 
         'Исполнение обязательств 
@@ -175,6 +181,7 @@ Partial Public Class FrmReportViewer
         Dim diIspoln As ExecuteQueryInfo = Sql.ExecuteQuery(sCmd)
         If (diIspoln.Status <> ExecuteCommandStatus.Success) Then
             Message.Error("Ошибка при формировании отчёта.", diIspoln.Error)
+            oRpt.Dispose() : Exit Sub
         End If
         '------------------------------------------------------
 
@@ -188,6 +195,7 @@ Partial Public Class FrmReportViewer
         Dim diIspolnIT As ExecuteQueryInfo = Sql.ExecuteQuery(sCmd)
         If (diIspolnIT.Status <> ExecuteCommandStatus.Success) Then
             Message.Error("Ошибка при формировании отчёта.", diIspolnIT.Error)
+            oRpt.Dispose() : Exit Sub
         End If
         '------------------------------------------------------
 
@@ -201,6 +209,7 @@ Partial Public Class FrmReportViewer
         Dim diZadol As ExecuteQueryInfo = Sql.ExecuteQuery(sCmd)
         If (diZadol.Status <> ExecuteCommandStatus.Success) Then
             Message.Error("Ошибка при формировании отчёта.", diZadol.Error)
+            oRpt.Dispose() : Exit Sub
         End If
 
 
