@@ -31,10 +31,11 @@ Partial Public Class FrmReportViewer
         SelectSqlCommand.Parameters.AddWithValue("@PS_ID", CInt(PS_ID))
         Dim SelectExecuteInfo As Security.ExecuteQueryInfo = _
         Security.Sql.ExecuteQuery(SelectSqlCommand)
-        ' A true Status is reported as an error, but building goes on and the table below is still
+        ' A true Status is reported as an error, and the report is then disposed without being
         ' bound. Every query in this method follows the same pattern.
         If SelectExecuteInfo.Status Then
             Message.Error("Ошибка при формировании отчёта.", SelectExecuteInfo.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
         ' The main report's table gets the procedure's name before binding, so the report sees it
         ' under that name.
@@ -50,6 +51,7 @@ Partial Public Class FrmReportViewer
         Security.Sql.ExecuteQuery(SelectSqlCommand1)
         If SelectExecuteInfo1.Status Then
             Message.Error("Ошибка при формировании отчёта.", SelectExecuteInfo1.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
 
         ' 4. Сведения о постановке на учет, переводе и снятии с учета контракта
@@ -62,6 +64,7 @@ Partial Public Class FrmReportViewer
         Security.Sql.ExecuteQuery(SelectSqlCommand2)
         If SelectExecuteInfo2.Status Then
             Message.Error("Ошибка при формировании отчёта.", SelectExecuteInfo2.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
 
 
@@ -75,6 +78,7 @@ Partial Public Class FrmReportViewer
         Security.Sql.ExecuteQuery(SelectSqlCommand3)
         If SelectExecuteInfo3.Status Then
             Message.Error("Ошибка при формировании отчёта.", SelectExecuteInfo3.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
 
         '8. Сведения о поступлении средств от нерезидента
@@ -85,6 +89,7 @@ Partial Public Class FrmReportViewer
         Dim SelectExecuteInfo4 As Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(SelectSqlCommand4)
         If SelectExecuteInfo4.Status Then
             Message.Error("Ошибка при формировании отчёта.", SelectExecuteInfo4.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
 
         'Раздел II. Сведения о фактическом поступлении средств от нерезидента по контракту 
@@ -96,6 +101,7 @@ Partial Public Class FrmReportViewer
         Dim SelectExecuteInfo5 As Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(SelectSqlCommand5)
         If SelectExecuteInfo5.Status Then
             Message.Error("Ошибка при формировании отчёта.", SelectExecuteInfo5.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
 
 
@@ -111,6 +117,7 @@ Partial Public Class FrmReportViewer
         Dim SelectExecuteInfo6 As Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(SelectSqlCommand6)
         If SelectExecuteInfo6.Status Then
             Message.Error("Ошибка при формировании отчёта.", SelectExecuteInfo6.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
 
 
@@ -124,6 +131,7 @@ Partial Public Class FrmReportViewer
         Dim SelectExecuteInfo19 As Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(SelectSqlCommand19)
         If SelectExecuteInfo19.Status Then
             Message.Error("Ошибка при формировании отчёта.", SelectExecuteInfo19.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
 
 
@@ -136,6 +144,7 @@ Partial Public Class FrmReportViewer
         Dim SelectExecuteInfo11 As Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(SelectSqlCommand11)
         If SelectExecuteInfo11.Status Then
             Message.Error("Ошибка при формировании отчёта.", SelectExecuteInfo11.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
 
 
@@ -147,6 +156,7 @@ Partial Public Class FrmReportViewer
         Dim SelectExecuteInfo111 As Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(SelectSqlCommand111)
         If SelectExecuteInfo111.Status Then
             Message.Error("Ошибка при формировании отчёта.", SelectExecuteInfo111.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
 
 
@@ -160,6 +170,7 @@ Partial Public Class FrmReportViewer
         Dim SelectExecuteInfo9 As Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(SelectSqlCommand9)
         If SelectExecuteInfo9.Status Then
             Message.Error("Ошибка при формировании отчёта.", SelectExecuteInfo9.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
 
         '6. Реквизиты участника внешнеэкономической сделки - посредника (ПО, Агента)
@@ -170,6 +181,7 @@ Partial Public Class FrmReportViewer
         Dim SelectExecuteInfo8 As Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(SelectSqlCommand8)
         If SelectExecuteInfo8.Status Then
             Message.Error("Ошибка при формировании отчёта.", SelectExecuteInfo8.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
 
         Dim Rs As CrystalDecisions.CrystalReports.Engine.ReportDocument
