@@ -31,6 +31,7 @@ Partial Public Class FrmReportViewer
         Dim queryInfo As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(tmpCmd)
         If queryInfo.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", queryInfo.Error)
+            rpt.Dispose() : Exit Sub
         End If
         ' The table is named before SetDataSource so that it carries the table name the report
         ' binds to.
@@ -77,6 +78,7 @@ Partial Public Class FrmReportViewer
         Dim queryInfo As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(tmpCmd)
         If queryInfo.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", queryInfo.Error)
+            rpt.Dispose() : Exit Sub
         End If
         queryInfo.DT.TableName = "CRP_CHECK_SROK_IMPORT_DOGOVOR"
         rpt.SetDataSource(queryInfo.DT)
@@ -114,6 +116,7 @@ Partial Public Class FrmReportViewer
         Dim queryInfo As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(tmpCmd)
         If queryInfo.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", queryInfo.Error)
+            rpt.Dispose() : Exit Sub
         End If
         queryInfo.DT.TableName = "CRP_CHECK_SROK_EXPORT_PS"
         rpt.SetDataSource(queryInfo.DT)
@@ -152,6 +155,7 @@ Partial Public Class FrmReportViewer
         Dim queryInfo As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(tmpCmd)
         If queryInfo.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", queryInfo.Error)
+            rpt.Dispose() : Exit Sub
         End If
         queryInfo.DT.TableName = "CRP_CHECK_SROK_EXPORT_DOGOVOR"
         rpt.SetDataSource(queryInfo.DT)
@@ -209,6 +213,7 @@ Partial Public Class FrmReportViewer
         Dim queryInfo As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(tmpCmd)
         If queryInfo.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", queryInfo.Error)
+            rpt.Dispose() : Exit Sub
         End If
         queryInfo.DT.TableName = "SPR_CONFIRM_SELECT_PD_OTCHET"
         rpt.SetDataSource(queryInfo.DT)
@@ -237,6 +242,7 @@ Partial Public Class FrmReportViewer
         Dim queryInfo2 As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(tmpCmd2)
         If queryInfo2.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", queryInfo2.Error)
+            rpt.Dispose() : Exit Sub
         End If
         queryInfo2.DT.TableName = "OTCHET_SPR_CONFIRM_ITOGI"
 
@@ -287,6 +293,7 @@ Partial Public Class FrmReportViewer
         Dim queryInfo As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(tmpCmd)
         If queryInfo.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", queryInfo.Error)
+            rpt.Dispose() : Exit Sub
         End If
         queryInfo.DT.TableName = "RESIDENTS_SELECT_OTCHET"
         rpt.SetDataSource(queryInfo.DT)
