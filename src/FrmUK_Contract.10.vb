@@ -287,9 +287,10 @@ Partial Public Class FrmUK_Contract
     Catch ex As Exception
 
       ' The full exception text, including the stack trace, is shown to the user, and the function
-      ' returns 0.
+      ' returns Abort (3), which stops the save or authorisation.
       MsgError("Ошибка при выполнении процедуры PS_CHECK_VIOLATIONS." + vbNewLine & _
                ex.ToString(), Me.Text)
+      CheckViolations = DialogResult.Abort
 
     Finally
 
