@@ -106,7 +106,7 @@ Partial Public Class FrmCloseAllPS
             End If
             Try
                 Dim DirToFile As String = ""
-                If (tbPathToFile.Text.Substring(tbPathToFile.Text.Trim.Length - 1, 1) = "\") = True Then
+                If (tbPathToFile.Text.Trim.Substring(tbPathToFile.Text.Trim.Length - 1, 1) = "\") = True Then
                     DirToFile = tbPathToFile.Text.Trim.Substring(0, tbPathToFile.Text.Trim.Length - 1)
                 Else
                     DirToFile = tbPathToFile.Text.Trim
@@ -137,7 +137,7 @@ Partial Public Class FrmCloseAllPS
             Else
                 Try
                     Dim DirToXML As String = ""
-                    If (tbPathToXML.Text.Substring(tbPathToXML.Text.Trim.Length - 1, 1) = "\") = True Then
+                    If (tbPathToXML.Text.Trim.Substring(tbPathToXML.Text.Trim.Length - 1, 1) = "\") = True Then
                         DirToXML = tbPathToXML.Text.Trim.Substring(0, tbPathToXML.Text.Trim.Length - 1)
                     Else
                         DirToXML = tbPathToXML.Text.Trim
