@@ -199,7 +199,7 @@ Partial Public Class FrmPereofAllPS
                     ' folder.
                     Try
                         Dim tmpstr As String = ""
-                        If tbPathToFile.Text.Substring(tbPathToFile.Text.Trim.Length - 1, 1) = "\" Then
+                        If tbPathToFile.Text.Trim.Substring(tbPathToFile.Text.Trim.Length - 1, 1) = "\" Then
                             tmpstr = tbPathToFile.Text.Trim.Substring(0, tbPathToFile.Text.Trim.Length - 1)
                         Else
                             tmpstr = tbPathToFile.Text.Trim
