@@ -24,6 +24,7 @@ Partial Public Class FrmReportViewer
         Dim exq1 As ExecuteQueryInfo = Sql.ExecuteQuery(cmd1)
         If exq1.Status <> ExecuteCommandStatus.OK Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", exq1.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         ' The result table is named after the procedure before the main report is bound to it.
         exq1.DT.TableName = "PS_SELECT_PRINT"
@@ -37,6 +38,7 @@ Partial Public Class FrmReportViewer
         Dim exq2 As ExecuteQueryInfo = Sql.ExecuteQuery(cmd2)
         If exq2.Status <> ExecuteCommandStatus.OK Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", exq2.Error, "")
+            Report.Dispose() : Exit Sub
         End If
 
         Dim cmd3 As SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.CRP_VBK_KR_TRANSH", CommandType.StoredProcedure)
@@ -46,6 +48,7 @@ Partial Public Class FrmReportViewer
         Dim exq3 As ExecuteQueryInfo = Sql.ExecuteQuery(cmd3)
         If exq3.Status <> ExecuteCommandStatus.OK Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", exq3.Error, "")
+            Report.Dispose() : Exit Sub
         End If
 
 
@@ -56,6 +59,7 @@ Partial Public Class FrmReportViewer
         Dim exq4 As ExecuteQueryInfo = Sql.ExecuteQuery(cmd4)
         If exq4.Status <> ExecuteCommandStatus.OK Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", exq4.Error, "")
+            Report.Dispose() : Exit Sub
         End If
 
         Dim cmd5 As SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.PS_MOD_SELECT_PRINT_138I", CommandType.StoredProcedure)
@@ -68,6 +72,7 @@ Partial Public Class FrmReportViewer
         Dim exq5 As ExecuteQueryInfo = Sql.ExecuteQuery(cmd5)
         If exq5.Status <> ExecuteCommandStatus.OK Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", exq5.Error, "")
+            Report.Dispose() : Exit Sub
         End If
 
         Dim cmd7 As SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.CRP_VBK_GRAF_VOZV_SELECT", CommandType.StoredProcedure)
@@ -77,6 +82,7 @@ Partial Public Class FrmReportViewer
         Dim exq7 As ExecuteQueryInfo = Sql.ExecuteQuery(cmd7)
         If exq7.Status <> ExecuteCommandStatus.OK Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", exq7.Error, "")
+            Report.Dispose() : Exit Sub
         End If
 
         Dim cmd8 As SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.ZAIM_SELECT", CommandType.StoredProcedure)
@@ -86,6 +92,7 @@ Partial Public Class FrmReportViewer
         Dim exq8 As ExecuteQueryInfo = Sql.ExecuteQuery(cmd8)
         If exq8.Status <> ExecuteCommandStatus.OK Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", exq8.Error, "")
+            Report.Dispose() : Exit Sub
         End If
 
         ' This is the same procedure with the same parameters as cmd1. Its separate result table
@@ -97,6 +104,7 @@ Partial Public Class FrmReportViewer
         Dim exq9 As ExecuteQueryInfo = Sql.ExecuteQuery(cmd9)
         If exq9.Status <> ExecuteCommandStatus.OK Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", exq9.Error, "")
+            Report.Dispose() : Exit Sub
         End If
 
         Dim cmd10 As SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.CRP_VBK_OPLATA_138", CommandType.StoredProcedure)
@@ -107,6 +115,7 @@ Partial Public Class FrmReportViewer
         Dim exq10 As ExecuteQueryInfo = Sql.ExecuteQuery(cmd10)
         If exq10.Status <> ExecuteCommandStatus.OK Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", exq10.Error, "")
+            Report.Dispose() : Exit Sub
         End If
 
         Dim cmd11 As SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.CRP_VBK_CONFIRM_138", CommandType.StoredProcedure)
@@ -120,6 +129,7 @@ Partial Public Class FrmReportViewer
         Dim exq11 As ExecuteQueryInfo = Sql.ExecuteQuery(cmd11)
         If exq11.Status <> ExecuteCommandStatus.OK Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", exq11.Error, "")
+            Report.Dispose() : Exit Sub
         End If
 
         Dim cmd12 As SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.PS_ZADOL_138", CommandType.StoredProcedure)
@@ -130,6 +140,7 @@ Partial Public Class FrmReportViewer
         Dim exq12 As ExecuteQueryInfo = Sql.ExecuteQuery(cmd12)
         If exq12.Status <> ExecuteCommandStatus.OK Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", exq12.Error, "")
+            Report.Dispose() : Exit Sub
         End If
 
         Dim cmd13 As SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.VIOLATIONS_VBK_V_I_SELECT", CommandType.StoredProcedure)
@@ -140,6 +151,7 @@ Partial Public Class FrmReportViewer
         Dim exq13 As ExecuteQueryInfo = Sql.ExecuteQuery(cmd13)
         If exq13.Status <> ExecuteCommandStatus.OK Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", exq13.Error, "")
+            Report.Dispose() : Exit Sub
         End If
 
         Dim cmd14 As SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.VIOLATIONS_VBK_V_II_SELECT", CommandType.StoredProcedure)
@@ -150,6 +162,7 @@ Partial Public Class FrmReportViewer
         Dim exq14 As ExecuteQueryInfo = Sql.ExecuteQuery(cmd14)
         If exq14.Status <> ExecuteCommandStatus.OK Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", exq14.Error, "")
+            Report.Dispose() : Exit Sub
         End If
 
         Dim SubRep As ReportDocument
