@@ -44,6 +44,7 @@ Partial Public Class FrmReportViewer
 
         If qiNerez.Status <> Security.ExecuteCommandStatus.SUCCESS Then
             Message.Error("Ошибка при формировании отчёта.", qiNerez.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
 
         Dim cmdTransh As SqlClient.SqlCommand = Current.Sql.NewSqlCommand("dbo.CRP_VBK_KR_TRANSH", CommandType.StoredProcedure)
@@ -55,6 +56,7 @@ Partial Public Class FrmReportViewer
 
         If qiTransh.Status <> Security.ExecuteCommandStatus.SUCCESS Then
             Message.Error("Ошибка при формировании отчёта.", qiTransh.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
 
         Dim cmd4_181 As SqlClient.SqlCommand = Current.Sql.NewSqlCommand("dbo.PS_PEREVOD_SELECT", CommandType.StoredProcedure)
@@ -66,6 +68,7 @@ Partial Public Class FrmReportViewer
 
         If qi4_181.Status <> Security.ExecuteCommandStatus.SUCCESS Then
             Message.Error("Ошибка при формировании отчёта.", qi4_181.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
 
         Dim cmdRazd5 As SqlClient.SqlCommand = Current.Sql.NewSqlCommand("dbo.PS_MOD_SELECT_PRINT_138I", CommandType.StoredProcedure)
@@ -79,6 +82,7 @@ Partial Public Class FrmReportViewer
 
         If qiRazd5.Status <> Security.ExecuteCommandStatus.SUCCESS Then
             Message.Error("Ошибка при формировании отчёта.", qiRazd5.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
 
         Dim cmd138Kr5 As SqlClient.SqlCommand = Current.Sql.NewSqlCommand("dbo.CRP_VBK_GRAF_VOZV_SELECT", CommandType.StoredProcedure)
@@ -90,6 +94,7 @@ Partial Public Class FrmReportViewer
 
         If qi138Kr5.Status <> Security.ExecuteCommandStatus.SUCCESS Then
             Message.Error("Ошибка при формировании отчёта.", qi138Kr5.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
 
         Dim cmdRazd6 As SqlClient.SqlCommand = Current.Sql.NewSqlCommand("dbo.ZAIM_SELECT", CommandType.StoredProcedure)
@@ -101,6 +106,7 @@ Partial Public Class FrmReportViewer
 
         If qiRazd6.Status <> Security.ExecuteCommandStatus.SUCCESS Then
             Message.Error("Ошибка при формировании отчёта.", qiRazd6.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
 
         ' This runs the same procedure with the same parameters as the main query, in its own
@@ -114,6 +120,7 @@ Partial Public Class FrmReportViewer
 
         If qi181Kr9.Status <> Security.ExecuteCommandStatus.SUCCESS Then
             Message.Error("Ошибка при формировании отчёта.", qi181Kr9.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
 
         Dim cmd138Kr9 As SqlClient.SqlCommand = Current.Sql.NewSqlCommand("dbo.CRP_VBK_OPLATA_138", CommandType.StoredProcedure)
@@ -126,6 +133,7 @@ Partial Public Class FrmReportViewer
 
         If qi138Kr9.Status <> Security.ExecuteCommandStatus.SUCCESS Then
             Message.Error("Ошибка при формировании отчёта.", qi138Kr9.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
 
         Dim cmdRazd2 As SqlClient.SqlCommand = Current.Sql.NewSqlCommand("dbo.CRP_VBK_CONFIRM_138", CommandType.StoredProcedure)
@@ -141,6 +149,7 @@ Partial Public Class FrmReportViewer
 
         If qiRazd2.Status <> Security.ExecuteCommandStatus.SUCCESS Then
             Message.Error("Ошибка при формировании отчёта.", qiRazd2.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
 
         Dim cmdRazd3 As SqlClient.SqlCommand = Current.Sql.NewSqlCommand("dbo.PS_ZADOL_138", CommandType.StoredProcedure)
@@ -153,6 +162,7 @@ Partial Public Class FrmReportViewer
 
         If qiRazd3.Status <> Security.ExecuteCommandStatus.SUCCESS Then
             Message.Error("Ошибка при формировании отчёта.", qiRazd3.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
 
         Dim cmdRazd4 As SqlClient.SqlCommand = Current.Sql.NewSqlCommand("dbo.VIOLATIONS_VBK_V_I_SELECT", CommandType.StoredProcedure)
@@ -165,6 +175,7 @@ Partial Public Class FrmReportViewer
 
         If qiRazd4.Status <> Security.ExecuteCommandStatus.SUCCESS Then
             Message.Error("Ошибка при формировании отчёта.", qiRazd4.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
 
         Dim cmdVI_II As SqlClient.SqlCommand = Current.Sql.NewSqlCommand("dbo.VIOLATIONS_VBK_V_II_SELECT", CommandType.StoredProcedure)
@@ -177,6 +188,7 @@ Partial Public Class FrmReportViewer
 
         If qiVI_II.Status <> Security.ExecuteCommandStatus.SUCCESS Then
             Message.Error("Ошибка при формировании отчёта.", qiVI_II.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
 
         ' Subreports are matched by their trimmed names. A subreport renamed in the report file,
