@@ -41,6 +41,7 @@ Partial Public Class FrmReportViewer
         Dim InfoMain As Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmdMain)
         If InfoMain.Status <> 0 Then
             Message.Error("Ошибка при формировании отчёта.", InfoMain.Error)
+            Rpt.Dispose() : Exit Sub
         End If
         InfoMain.DT.TableName = "PS_SELECT_PRINT"
         Rpt.SetDataSource(InfoMain.DT)
@@ -54,6 +55,7 @@ Partial Public Class FrmReportViewer
         Dim InfoSubrepor As Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmdSubrepor)
         If InfoSubrepor.Status <> 0 Then
             Message.Error("Ошибка при формировании отчёта.", InfoSubrepor.Error)
+            Rpt.Dispose() : Exit Sub
         End If
 
         ''4.
@@ -64,6 +66,7 @@ Partial Public Class FrmReportViewer
         Dim InfoSubreport4 As Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmdSubreport4)
         If InfoSubreport4.Status <> 0 Then
             Message.Error("Ошибка при формировании отчёта.", InfoSubreport4.Error)
+            Rpt.Dispose() : Exit Sub
         End If
 
         '' 5.1.
@@ -75,6 +78,7 @@ Partial Public Class FrmReportViewer
         Dim InfoSub3 As Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmdSub3)
         If InfoSub3.Status <> 0 Then
             Message.Error("Ошибка при формировании отчёта.", InfoSub3.Error)
+            Rpt.Dispose() : Exit Sub
         End If
 
         '' 8.
@@ -85,6 +89,7 @@ Partial Public Class FrmReportViewer
         Dim InfoMain8 As Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmdMain8)
         If InfoMain8.Status <> 0 Then
             Message.Error("Ошибка при формировании отчёта.", InfoMain8.Error)
+            Rpt.Dispose() : Exit Sub
         End If
 
         '' подотчет. сведения по внешнеторговому контракту
@@ -96,6 +101,7 @@ Partial Public Class FrmReportViewer
         Dim InfoVnesh As Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmdVnesh)
         If InfoVnesh.Status <> 0 Then
             Message.Error("Ошибка при формировании отчёта.", InfoVnesh.Error)
+            Rpt.Dispose() : Exit Sub
         End If
 
         '' подотчет. подтверждающие документы
@@ -108,6 +114,7 @@ Partial Public Class FrmReportViewer
         Dim InfoConfirm As Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmdConfirm)
         If InfoConfirm.Status <> 0 Then
             Message.Error("Ошибка при формировании отчёта.", InfoConfirm.Error)
+            Rpt.Dispose() : Exit Sub
         End If
 
         ' This is the same procedure as the one above, with @PR_N_RAZDEL_VBK "2" instead of "1".
@@ -121,6 +128,7 @@ Partial Public Class FrmReportViewer
         Dim InfoConfirm2 As Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmdConfirm2)
         If InfoConfirm2.Status <> 0 Then
             Message.Error("Ошибка при формировании отчёта.", InfoConfirm2.Error)
+            Rpt.Dispose() : Exit Sub
         End If
 
         '' подотчет. НарушенияØ138
@@ -132,6 +140,7 @@ Partial Public Class FrmReportViewer
         Dim InfoRazdelIV_I As Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmdRazdelIV_I)
         If InfoRazdelIV_I.Status <> 0 Then
             Message.Error("Ошибка при формировании отчёта.", InfoRazdelIV_I.Error)
+            Rpt.Dispose() : Exit Sub
         End If
 
         Dim cmdRazdelIV_II As SqlClient.SqlCommand = Current.Sql.NewSqlCommand("dbo.VIOLATIONS_VBK_IV_II_SELECT", CommandType.StoredProcedure)
@@ -142,6 +151,7 @@ Partial Public Class FrmReportViewer
         Dim InfoRazdelIV_II As Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmdRazdelIV_II)
         If InfoRazdelIV_II.Status <> 0 Then
             Message.Error("Ошибка при формировании отчёта.", InfoRazdelIV_II.Error)
+            Rpt.Dispose() : Exit Sub
         End If
 
         '' подотчет. сальдо Ø138
@@ -153,6 +163,7 @@ Partial Public Class FrmReportViewer
         Dim InfoRazdelV As Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmdRazdelV)
         If InfoRazdelV.Status <> 0 Then
             Message.Error("Ошибка при формировании отчёта.", InfoRazdelV.Error)
+            Rpt.Dispose() : Exit Sub
         End If
 
         '' подотчет. таблица Третьих лиц
@@ -163,6 +174,7 @@ Partial Public Class FrmReportViewer
         Dim InfoThirdParty As Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmdThirdParty)
         If InfoThirdParty.Status <> 0 Then
             Message.Error("Ошибка при формировании отчёта.", InfoThirdParty.Error)
+            Rpt.Dispose() : Exit Sub
         End If
 
         ' задаем источник данных для подотчетных таблиц
