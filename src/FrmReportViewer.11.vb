@@ -72,6 +72,7 @@ Partial Public Class FrmReportViewer
         Dim QueryInfoPS_SELECT_PRINT_1 As ExecuteQueryInfo = Sql.ExecuteQuery(cmdPS_SELECT_PRINT_1)
         If QueryInfoPS_SELECT_PRINT_1.Status <> ExecuteCommandStatus.Executed Then
             Message.Error("Ошибка при формировании отчёта.", QueryInfoPS_SELECT_PRINT_1.Error)
+            rptdoc.Dispose() : Exit Sub
         End If
         ''''''''''''''''''''''''''''''''''''''''''''''''''''
         Dim cmdPS_SELECT_PRINT_4 = BCCAS.Current.Sql.NewSqlCommand("dbo.PS_PEREVOD_SELECT", CommandType.StoredProcedure)
@@ -81,6 +82,7 @@ Partial Public Class FrmReportViewer
         Dim QueryInfoPS_SELECT_PRINT_4 As ExecuteQueryInfo = Sql.ExecuteQuery(cmdPS_SELECT_PRINT_4)
         If QueryInfoPS_SELECT_PRINT_4.Status <> ExecuteCommandStatus.Executed Then
             Message.Error("Ошибка при формировании отчёта.", QueryInfoPS_SELECT_PRINT_4.Error)
+            rptdoc.Dispose() : Exit Sub
         End If
         ''''''''''''''''''''''''''''''''''''''''''''''''''''
         Dim cmdPS_MOD_138I_1 = BCCAS.Current.Sql.NewSqlCommand("dbo.PS_MOD_SELECT_PRINT_138I", CommandType.StoredProcedure)
@@ -93,6 +95,7 @@ Partial Public Class FrmReportViewer
         Dim QueryInfo_PS_MOD_138I_1 As ExecuteQueryInfo = Sql.ExecuteQuery(cmdPS_MOD_138I_1)
         If QueryInfo_PS_MOD_138I_1.Status <> ExecuteCommandStatus.Executed Then
             Message.Error("Ошибка при формировании отчёта.", QueryInfo_PS_MOD_138I_1.Error)
+            rptdoc.Dispose() : Exit Sub
         End If
 
 
@@ -104,6 +107,7 @@ Partial Public Class FrmReportViewer
         Dim QueryInfo_PS_SELECT_PRINT_2 As ExecuteQueryInfo = Sql.ExecuteQuery(cmdPS_SELECT_PRINT_2)
         If QueryInfo_PS_SELECT_PRINT_2.Status <> ExecuteCommandStatus.Executed Then
             Message.Error("Ошибка при формировании отчёта.", QueryInfo_PS_SELECT_PRINT_2.Error)
+            rptdoc.Dispose() : Exit Sub
         End If
 
         '--------------------------------------------------------------------------------------------------------------------------
@@ -116,6 +120,7 @@ Partial Public Class FrmReportViewer
         Dim QueryInfo_CRP_VBK_OPLATA_138 As ExecuteQueryInfo = Sql.ExecuteQuery(cmdCRP_VBK_OPLATA_138)
         If QueryInfo_CRP_VBK_OPLATA_138.Status <> ExecuteCommandStatus.Executed Then
             Message.Error("Ошибка при формировании отчёта.", QueryInfo_CRP_VBK_OPLATA_138.Error)
+            rptdoc.Dispose() : Exit Sub
         End If
 
         Dim cmdCRP_VBK_CONFIRM_138 = BCCAS.Current.Sql.NewSqlCommand("dbo.CRP_VBK_CONFIRM_138", CommandType.StoredProcedure)
@@ -129,6 +134,7 @@ Partial Public Class FrmReportViewer
         Dim QueryInfo_CRP_VBK_CONFIRM = Sql.ExecuteQuery(cmdCRP_VBK_CONFIRM_138)
         If QueryInfo_CRP_VBK_CONFIRM.Status <> ExecuteCommandStatus.Executed Then
             Message.Error("Ошибка при формировании отчёта.", QueryInfo_CRP_VBK_CONFIRM.Error)
+            rptdoc.Dispose() : Exit Sub
         End If
 
         Dim cmdCRP_VBK_CONFIRM_1 = BCCAS.Current.Sql.NewSqlCommand("dbo.CRP_VBK_CONFIRM_138", CommandType.StoredProcedure)
@@ -140,6 +146,7 @@ Partial Public Class FrmReportViewer
         Dim QueryInfo_CRP_VBK_CONFIRM_1 = Sql.ExecuteQuery(cmdCRP_VBK_CONFIRM_1)
         If QueryInfo_CRP_VBK_CONFIRM_1.Status <> ExecuteCommandStatus.Executed Then
             Message.Error("Ошибка при формировании отчёта.", QueryInfo_CRP_VBK_CONFIRM_1.Error)
+            rptdoc.Dispose() : Exit Sub
         End If
 
         Dim cmdVIOLATIONS_VBK_IV_I_SELECT = BCCAS.Current.Sql.NewSqlCommand("dbo.VIOLATIONS_VBK_IV_I_SELECT", CommandType.StoredProcedure)
@@ -150,6 +157,7 @@ Partial Public Class FrmReportViewer
         Dim QueryInfo_VIOLATIONS_VBK_IV_I_SELECT = Sql.ExecuteQuery(cmdVIOLATIONS_VBK_IV_I_SELECT)
         If QueryInfo_VIOLATIONS_VBK_IV_I_SELECT.Status <> ExecuteCommandStatus.Executed Then
             Message.Error("Ошибка при формировании отчёта.", QueryInfo_VIOLATIONS_VBK_IV_I_SELECT.Error)
+            rptdoc.Dispose() : Exit Sub
         End If
 
         Dim cmdVIOLATIONS_VBK_IV_II_SELECT = BCCAS.Current.Sql.NewSqlCommand("dbo.VIOLATIONS_VBK_IV_II_SELECT", CommandType.StoredProcedure)
@@ -160,6 +168,7 @@ Partial Public Class FrmReportViewer
         Dim QueryInfo_VIOLATIONS_VBK_IV_II_SELECT = Sql.ExecuteQuery(cmdVIOLATIONS_VBK_IV_II_SELECT)
         If QueryInfo_VIOLATIONS_VBK_IV_II_SELECT.Status <> ExecuteCommandStatus.Executed Then
             Message.Error("Ошибка при формировании отчёта.", QueryInfo_VIOLATIONS_VBK_IV_II_SELECT.Error)
+            rptdoc.Dispose() : Exit Sub
         End If
 
         Dim cmdPS_SALDO = BCCAS.Current.Sql.NewSqlCommand("dbo.PS_SALDO_138", CommandType.StoredProcedure)
@@ -172,6 +181,7 @@ Partial Public Class FrmReportViewer
 
         If QueryInfo_PS_SALDO.Status <> ExecuteCommandStatus.Executed Then
             Message.Error("Ошибка при формировании отчёта.", QueryInfo_PS_SALDO.Error)
+            rptdoc.Dispose() : Exit Sub
         End If
 
         '------------------------------------------------------------------------------------------------------------------------------------
