@@ -44,14 +44,14 @@ Partial Public Class FrmReportViewer
         comm2.Parameters.AddWithValue("@RESIDENT_ID", CInt(RESIDENT_ID))
         comm2.Parameters.AddWithValue("@PS_ID", CInt(PS_ID))
         Dim Rez2 = Security.Sql.ExecuteQuery(comm2)
-        If Rez2.Status <> ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка при формировании отчёта.", Rez2.Error, "")
+        If Rez2.Status <> ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка при формировании отчёта.", Rez2.Error, "") : report.Dispose() : Exit Sub
 
         Dim comm3 = Current.Sql.NewSqlCommand("dbo.PS_PEREVOD_SELECT", CommandType.StoredProcedure)
         comm3.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
         comm3.Parameters.AddWithValue("@RESIDENT_ID", CInt(RESIDENT_ID))
         comm3.Parameters.AddWithValue("@PS_ID", CInt(PS_ID))
         Dim Rez3 = Security.Sql.ExecuteQuery(comm3)
-        If Rez3.Status <> ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка при формировании отчёта.", Rez3.Error, "")
+        If Rez3.Status <> ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка при формировании отчёта.", Rez3.Error, "") : report.Dispose() : Exit Sub
 
         Dim comm4 = Current.Sql.NewSqlCommand("dbo.PS_MOD_SELECT_PRINT_138I", CommandType.StoredProcedure)
         comm4.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
@@ -59,7 +59,7 @@ Partial Public Class FrmReportViewer
         comm4.Parameters.AddWithValue("@PS_ID", CInt(PS_ID))
         comm4.Parameters.AddWithValue("@D_CALC", Common.gBaseDate)
         Dim rez4 = Security.Sql.ExecuteQuery(comm4)
-        If rez4.Status <> ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка при формировании отчёта.", rez4.Error, "")
+        If rez4.Status <> ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка при формировании отчёта.", rez4.Error, "") : report.Dispose() : Exit Sub
 
         ' This reruns the same procedure with the same keys as the main query. Its separate result
         ' feeds subreport 8.
@@ -68,7 +68,7 @@ Partial Public Class FrmReportViewer
         comm5.Parameters.AddWithValue("@RESIDENT_ID", CInt(RESIDENT_ID))
         comm5.Parameters.AddWithValue("@PS_ID", CInt(PS_ID))
         Dim Rez5 = Security.Sql.ExecuteQuery(comm5)
-        If Rez5.Status <> ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка при формировании отчёта.", Rez5.Error, "")
+        If Rez5.Status <> ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка при формировании отчёта.", Rez5.Error, "") : report.Dispose() : Exit Sub
 
         Dim comm6 = Current.Sql.NewSqlCommand("dbo.CRP_VBK_OPLATA_138", CommandType.StoredProcedure)
         comm6.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
@@ -76,7 +76,7 @@ Partial Public Class FrmReportViewer
         comm6.Parameters.AddWithValue("@PS_ID", CInt(PS_ID))
         comm6.Parameters.AddWithValue("@D_CALC", Common.gBaseDate)
         Dim Rez6 = Security.Sql.ExecuteQuery(comm6)
-        If Rez6.Status <> ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка при формировании отчёта.", Rez6.Error, "")
+        If Rez6.Status <> ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка при формировании отчёта.", Rez6.Error, "") : report.Dispose() : Exit Sub
 
         Dim comm7 = Current.Sql.NewSqlCommand("dbo.CRP_VBK_CONFIRM_138", CommandType.StoredProcedure)
         comm7.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
@@ -87,7 +87,7 @@ Partial Public Class FrmReportViewer
         comm7.Parameters.AddWithValue("@PR_N_RAZDEL_VBK", CStr("1"))
         comm7.Parameters.AddWithValue("@D_CALC", Common.gBaseDate)
         Dim Rez7 = Security.Sql.ExecuteQuery(comm7)
-        If Rez7.Status <> ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка при формировании отчёта.", Rez7.Error, "")
+        If Rez7.Status <> ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка при формировании отчёта.", Rez7.Error, "") : report.Dispose() : Exit Sub
 
         Dim comm71 = Current.Sql.NewSqlCommand("dbo.CRP_VBK_CONFIRM_138", CommandType.StoredProcedure)
         comm71.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
@@ -96,7 +96,7 @@ Partial Public Class FrmReportViewer
         comm71.Parameters.AddWithValue("@PR_N_RAZDEL_VBK", CStr("2"))
         comm71.Parameters.AddWithValue("@D_CALC", Common.gBaseDate)
         Dim Rez71 = Security.Sql.ExecuteQuery(comm71)
-        If Rez71.Status <> ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка при формировании отчёта.", Rez71.Error, "")
+        If Rez71.Status <> ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка при формировании отчёта.", Rez71.Error, "") : report.Dispose() : Exit Sub
 
         Dim comm8 = Current.Sql.NewSqlCommand("dbo.VIOLATIONS_VBK_IV_I_SELECT", CommandType.StoredProcedure)
         comm8.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
@@ -104,7 +104,7 @@ Partial Public Class FrmReportViewer
         comm8.Parameters.AddWithValue("@PS_ID", CInt(PS_ID))
         comm8.Parameters.AddWithValue("@D_CALC", Common.gBaseDate)
         Dim Rez8 = Security.Sql.ExecuteQuery(comm8)
-        If Rez8.Status <> ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка при формировании отчёта.", Rez8.Error, "")
+        If Rez8.Status <> ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка при формировании отчёта.", Rez8.Error, "") : report.Dispose() : Exit Sub
 
         Dim comm81 = Current.Sql.NewSqlCommand("dbo.VIOLATIONS_VBK_IV_II_SELECT", CommandType.StoredProcedure)
         comm81.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
@@ -112,7 +112,7 @@ Partial Public Class FrmReportViewer
         comm81.Parameters.AddWithValue("@PS_ID", CInt(PS_ID))
         comm81.Parameters.AddWithValue("@D_CALC", Common.gBaseDate)
         Dim Rez81 = Security.Sql.ExecuteQuery(comm81)
-        If Rez81.Status <> ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка при формировании отчёта.", Rez81.Error, "")
+        If Rez81.Status <> ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка при формировании отчёта.", Rez81.Error, "") : report.Dispose() : Exit Sub
 
         Dim comm9 = Current.Sql.NewSqlCommand("dbo.PS_SALDO_138", CommandType.StoredProcedure)
         comm9.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
@@ -120,7 +120,7 @@ Partial Public Class FrmReportViewer
         comm9.Parameters.AddWithValue("@PS_ID", CInt(PS_ID))
         comm9.Parameters.AddWithValue("@D_CALC", Common.gBaseDate)
         Dim Rez9 = Security.Sql.ExecuteQuery(comm9)
-        If Rez9.Status <> ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка при формировании отчёта.", Rez9.Error, "")
+        If Rez9.Status <> ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка при формировании отчёта.", Rez9.Error, "") : report.Dispose() : Exit Sub
 
 
         Dim rep As CrystalDecisions.CrystalReports.Engine.ReportDocument
