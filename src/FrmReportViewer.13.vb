@@ -30,6 +30,7 @@ Partial Public Class FrmReportViewer
         Dim eqiPS As Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmd1)
         If eqiPS.Status <> Security.ExecuteCommandStatus.Success Then
             Message.Error("Ошибка при формировании отчёта.", eqiPS.Error, "")
+            myRpt.Dispose() : Exit Sub
         End If
         ' The main report binds to its table by this name, so it must match the table name in the
         ' report's design.
@@ -44,6 +45,7 @@ Partial Public Class FrmReportViewer
         Dim eqiNP As Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmd2)
         If eqiNP.Status <> Security.ExecuteCommandStatus.Success Then
             Message.Error("Ошибка при формировании отчёта.", eqiNP.Error, "")
+            myRpt.Dispose() : Exit Sub
         End If
 
         Dim cmd3 As SqlCommand = Current.Sql.NewSqlCommand("dbo.PS_PEREVOD_SELECT", CommandType.StoredProcedure)
@@ -54,6 +56,7 @@ Partial Public Class FrmReportViewer
         Dim eqiPER As Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmd3)
         If eqiPER.Status <> Security.ExecuteCommandStatus.Success Then
             Message.Error("Ошибка при формировании отчёта.", eqiPER.Error, "")
+            myRpt.Dispose() : Exit Sub
         End If
 
 
@@ -68,6 +71,7 @@ Partial Public Class FrmReportViewer
         Dim eqiPS_MOD As Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmd_PS_MOD)
         If eqiPS_MOD.Status <> Security.ExecuteCommandStatus.Success Then
             Message.Error("Ошибка при формировании отчёта.", eqiPS_MOD.Error, "")
+            myRpt.Dispose() : Exit Sub
         End If
         Dim cmd1_Informations As SqlCommand = Current.Sql.NewSqlCommand("dbo.PS_SELECT_BY_ID", CommandType.StoredProcedure)
         cmd1_Informations.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
@@ -77,6 +81,7 @@ Partial Public Class FrmReportViewer
         Dim eqiALL_PS As Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmd1_Informations)
         If eqiALL_PS.Status <> Security.ExecuteCommandStatus.Success Then
             Message.Error("Ошибка при формировании отчёта.", eqiALL_PS.Error, "")
+            myRpt.Dispose() : Exit Sub
         End If
         Dim cmd1_ALL As SqlCommand = Current.Sql.NewSqlCommand("dbo.CRP_VBK_OPLATA_138", CommandType.StoredProcedure)
         cmd1_ALL.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
@@ -86,6 +91,7 @@ Partial Public Class FrmReportViewer
         Dim eqiALL_1 As Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmd1_ALL)
         If eqiALL_1.Status <> Security.ExecuteCommandStatus.Success Then
             Message.Error("Ошибка при формировании отчёта.", eqiALL_1.Error, "")
+            myRpt.Dispose() : Exit Sub
         End If
         Dim cmd2_ALL As SqlCommand = Current.Sql.NewSqlCommand("dbo.CRP_VBK_CONFIRM_138", CommandType.StoredProcedure)
         cmd2_ALL.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
@@ -96,6 +102,7 @@ Partial Public Class FrmReportViewer
         Dim eqiALL_2 As Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmd2_ALL)
         If eqiALL_2.Status <> Security.ExecuteCommandStatus.Success Then
             Message.Error("Ошибка при формировании отчёта.", eqiALL_2.Error, "")
+            myRpt.Dispose() : Exit Sub
         End If
         ' This is the same procedure as the Section III.I query. Only @PR_N_RAZDEL_VBK differs
         ' ("1" there, "2" here), and that switch alone separates the two confirming-document
@@ -109,6 +116,7 @@ Partial Public Class FrmReportViewer
         Dim eqiALL_3 As Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmd3_ALL)
         If eqiALL_3.Status <> Security.ExecuteCommandStatus.Success Then
             Message.Error("Ошибка при формировании отчёта.", eqiALL_3.Error, "")
+            myRpt.Dispose() : Exit Sub
         End If
 
         Dim cmd_IV_I As SqlCommand = Current.Sql.NewSqlCommand("dbo.VIOLATIONS_VBK_IV_I_SELECT", CommandType.StoredProcedure)
@@ -119,6 +127,7 @@ Partial Public Class FrmReportViewer
         Dim eqiIV_I As Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmd_IV_I)
         If eqiIV_I.Status <> Security.ExecuteCommandStatus.Success Then
             Message.Error("Ошибка при формировании отчёта.", eqiIV_I.Error, "")
+            myRpt.Dispose() : Exit Sub
         End If
 
         Dim cmd_IV_II As SqlCommand = Current.Sql.NewSqlCommand("dbo.VIOLATIONS_VBK_IV_II_SELECT", CommandType.StoredProcedure)
@@ -129,6 +138,7 @@ Partial Public Class FrmReportViewer
         Dim eqiIV_II As Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmd_IV_II)
         If eqiIV_II.Status <> Security.ExecuteCommandStatus.Success Then
             Message.Error("Ошибка при формировании отчёта.", eqiIV_II.Error, "")
+            myRpt.Dispose() : Exit Sub
         End If
 
         Dim cmd_V As SqlCommand = Current.Sql.NewSqlCommand("dbo.PS_SALDO_138", CommandType.StoredProcedure)
@@ -139,6 +149,7 @@ Partial Public Class FrmReportViewer
         Dim eqiV As Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmd_V)
         If eqiV.Status <> Security.ExecuteCommandStatus.Success Then
             Message.Error("Ошибка при формировании отчёта.", eqiV.Error, "")
+            myRpt.Dispose() : Exit Sub
         End If
 
 
