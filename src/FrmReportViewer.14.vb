@@ -27,7 +27,7 @@ Partial Public Class FrmReportViewer
         cmd_SelectPRINT_PS.Parameters.AddWithValue("@PS_ID", CInt(PS_ID))
 
         Dim result_PS As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmd_SelectPRINT_PS)
-        If result_PS.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка при формировании отчёта.", result_PS.Error, "")
+        If result_PS.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка при формировании отчёта.", result_PS.Error, "") : cryVBK.Dispose() : Exit Sub
         ' The main report is bound by this table name, so it must match the table the report was
         ' designed against.
         result_PS.DT.TableName = "PS_SELECT_PRINT"
@@ -38,14 +38,14 @@ Partial Public Class FrmReportViewer
         cmdIN_PART.Parameters.AddWithValue("@RESIDENT_ID", CInt(RESIDENT_ID))
         cmdIN_PART.Parameters.AddWithValue("@PS_ID", CInt(PS_ID))
         Dim resultBY_PS As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmdIN_PART)
-        If resultBY_PS.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка при формировании отчёта.", resultBY_PS.Error, "")
+        If resultBY_PS.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка при формировании отчёта.", resultBY_PS.Error, "") : cryVBK.Dispose() : Exit Sub
         '---------------------------------------------------------------------------------------------------------------------
         Dim cmdPEREVOD_PS As SqlClient.SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.PS_PEREVOD_SELECT", CommandType.StoredProcedure)
         cmdPEREVOD_PS.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
         cmdPEREVOD_PS.Parameters.AddWithValue("@RESIDENT_ID", CInt(RESIDENT_ID))
         cmdPEREVOD_PS.Parameters.AddWithValue("@PS_ID", CInt(PS_ID))
         Dim resultPEREVOD_PS As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmdPEREVOD_PS)
-        If resultPEREVOD_PS.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка при формировании отчёта.", resultPEREVOD_PS.Error, "")
+        If resultPEREVOD_PS.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка при формировании отчёта.", resultPEREVOD_PS.Error, "") : cryVBK.Dispose() : Exit Sub
         '---------------------------------------------------------------------------------------------------------------------
         Dim cmdMOD_PS As SqlClient.SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.PS_MOD_SELECT_PRINT_138I", CommandType.StoredProcedure)
         cmdMOD_PS.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
@@ -56,7 +56,7 @@ Partial Public Class FrmReportViewer
         cmdMOD_PS.Parameters.AddWithValue("@D_CALC", DBNull.Value)
 
         Dim resultMOD_PS As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmdMOD_PS)
-        If resultMOD_PS.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка при формировании отчёта.", resultMOD_PS.Error, "")
+        If resultMOD_PS.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка при формировании отчёта.", resultMOD_PS.Error, "") : cryVBK.Dispose() : Exit Sub
         '------------------------------------------------------------------------------------------------------
         Dim cmdPS As SqlClient.SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.PS_SELECT_BY_ID", CommandType.StoredProcedure)
         cmdPS.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
@@ -64,7 +64,7 @@ Partial Public Class FrmReportViewer
         cmdPS.Parameters.AddWithValue("@PS_ID", CInt(PS_ID))
 
         Dim resultPS As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmdPS)
-        If resultPS.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка при формировании отчёта.", resultPS.Error, "")
+        If resultPS.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка при формировании отчёта.", resultPS.Error, "") : cryVBK.Dispose() : Exit Sub
         '------------------------------------- Раздел II. -----------------------------------------
         Dim cmd2_5_1_5_2 As SqlClient.SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.CRP_VBK_OPLATA_138", CommandType.StoredProcedure)
         cmd2_5_1_5_2.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
@@ -73,7 +73,7 @@ Partial Public Class FrmReportViewer
         cmd2_5_1_5_2.Parameters.AddWithValue("@D_CALC", DBNull.Value)
 
         Dim result2_5_1_5_2 As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmd2_5_1_5_2)
-        If result2_5_1_5_2.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка при формировании отчёта.", result2_5_1_5_2.Error, "")
+        If result2_5_1_5_2.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка при формировании отчёта.", result2_5_1_5_2.Error, "") : cryVBK.Dispose() : Exit Sub
         '--------------------------------------- III-I -------------------------------------------
         Dim cmd4_1_3_1 As SqlClient.SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.CRP_VBK_CONFIRM_138", CommandType.StoredProcedure)
         cmd4_1_3_1.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
@@ -84,7 +84,7 @@ Partial Public Class FrmReportViewer
         cmd4_1_3_1.Parameters.AddWithValue("@PR_N_RAZDEL_VBK", "1")
         cmd4_1_3_1.Parameters.AddWithValue("@D_CALC", DBNull.Value)
         Dim result4_1_3_1 As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmd4_1_3_1)
-        If result4_1_3_1.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка при формировании отчёта.", result4_1_3_1.Error, "")
+        If result4_1_3_1.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка при формировании отчёта.", result4_1_3_1.Error, "") : cryVBK.Dispose() : Exit Sub
         '--------------------------------------- III-II -------------------------------------------
         Dim cmd3_2_3_2 As SqlClient.SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.CRP_VBK_CONFIRM_138", CommandType.StoredProcedure)
         cmd3_2_3_2.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
@@ -93,7 +93,7 @@ Partial Public Class FrmReportViewer
         cmd3_2_3_2.Parameters.AddWithValue("@PR_N_RAZDEL_VBK", "2")
         cmd3_2_3_2.Parameters.AddWithValue("@D_CALC", DBNull.Value)
         Dim result3_2_3_2 As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmd3_2_3_2)
-        If result3_2_3_2.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка при формировании отчёта.", result3_2_3_2.Error, "")
+        If result3_2_3_2.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка при формировании отчёта.", result3_2_3_2.Error, "") : cryVBK.Dispose() : Exit Sub
         '--------------------------------------- IV.I ------------------------------------------
         Dim cmdIV_I As SqlClient.SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.VIOLATIONS_VBK_IV_I_SELECT", CommandType.StoredProcedure)
         cmdIV_I.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
@@ -101,7 +101,7 @@ Partial Public Class FrmReportViewer
         cmdIV_I.Parameters.AddWithValue("@PS_ID", CInt(PS_ID))
         cmdIV_I.Parameters.AddWithValue("@D_CALC", DBNull.Value)
         Dim result_IV_I As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmdIV_I)
-        If result_IV_I.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка при формировании отчёта.", result_IV_I.Error, "")
+        If result_IV_I.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка при формировании отчёта.", result_IV_I.Error, "") : cryVBK.Dispose() : Exit Sub
         '--------------------------------------- IV.II ------------------------------------------
         Dim cmdIV_II As SqlClient.SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.VIOLATIONS_VBK_IV_II_SELECT", CommandType.StoredProcedure)
         cmdIV_II.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
@@ -109,7 +109,7 @@ Partial Public Class FrmReportViewer
         cmdIV_II.Parameters.AddWithValue("@PS_ID", CInt(PS_ID))
         cmdIV_II.Parameters.AddWithValue("@D_CALC", DBNull.Value)
         Dim result_IV_II As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmdIV_II)
-        If result_IV_II.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка при формировании отчёта.", result_IV_II.Error, "")
+        If result_IV_II.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка при формировании отчёта.", result_IV_II.Error, "") : cryVBK.Dispose() : Exit Sub
         '--------------------------------------- V ------------------------------------------
         Dim cmdV As SqlClient.SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.PS_SALDO_138", CommandType.StoredProcedure)
         cmdV.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
@@ -117,7 +117,7 @@ Partial Public Class FrmReportViewer
         cmdV.Parameters.AddWithValue("@PS_ID", CInt(PS_ID))
         cmdV.Parameters.AddWithValue("@D_CALC", DBNull.Value)
         Dim resultV As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmdV)
-        If resultV.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка при формировании отчёта.", resultV.Error, "")
+        If resultV.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then BCCAS.Message.Error("Ошибка при формировании отчёта.", resultV.Error, "") : cryVBK.Dispose() : Exit Sub
         '--------------------------------------------------------------------------------------
 
         For Each nameSubRep As CrystalDecisions.CrystalReports.Engine.ReportDocument In cryVBK.Subreports
