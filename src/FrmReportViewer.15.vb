@@ -29,6 +29,7 @@ Partial Public Class FrmReportViewer
         Dim infoPrint As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmdPrint)
         If infoPrint.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", infoPrint.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
         ' The table is renamed to the name the main report expects before binding, so that its
         ' fields resolve.
@@ -42,6 +43,7 @@ Partial Public Class FrmReportViewer
         Dim infoNonResident As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmdNonResident)
         If infoNonResident.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", infoNonResident.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
 
         Dim cmdPerevod As SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.PS_PEREVOD_SELECT", CommandType.StoredProcedure)
@@ -51,6 +53,7 @@ Partial Public Class FrmReportViewer
         Dim infoPerevod As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmdPerevod)
         If infoPerevod.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", infoPerevod.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
 
         Dim cmdMod As SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.PS_MOD_SELECT_PRINT_138I", CommandType.StoredProcedure)
@@ -62,6 +65,7 @@ Partial Public Class FrmReportViewer
         Dim infoMod As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmdMod)
         If infoMod.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", infoMod.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
 
         Dim cmdById As SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.PS_SELECT_BY_ID", CommandType.StoredProcedure)
@@ -71,6 +75,7 @@ Partial Public Class FrmReportViewer
         Dim infoById As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmdById)
         If infoById.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", infoById.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
 
         Dim cmdOplata As SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.CRP_VBK_OPLATA_138", CommandType.StoredProcedure)
@@ -81,6 +86,7 @@ Partial Public Class FrmReportViewer
         Dim infoOplata As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmdOplata)
         If infoOplata.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", infoOplata.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
 
         Dim cmdConfirm As SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.CRP_VBK_CONFIRM_138", CommandType.StoredProcedure)
@@ -92,6 +98,7 @@ Partial Public Class FrmReportViewer
         Dim infoConfirm As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmdConfirm)
         If infoConfirm.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", infoConfirm.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
 
         Dim cmdViolationsI As SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.VIOLATIONS_VBK_IV_I_SELECT", CommandType.StoredProcedure)
@@ -102,6 +109,7 @@ Partial Public Class FrmReportViewer
         Dim infoViolationsI As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmdViolationsI)
         If infoViolationsI.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", infoViolationsI.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
 
         Dim cmdViolationsII As SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.VIOLATIONS_VBK_IV_II_SELECT", CommandType.StoredProcedure)
@@ -112,6 +120,7 @@ Partial Public Class FrmReportViewer
         Dim infoViolationsII As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmdViolationsII)
         If infoViolationsII.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", infoViolationsII.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
 
         Dim cmdSaldo As SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.PS_SALDO_138", CommandType.StoredProcedure)
@@ -122,6 +131,7 @@ Partial Public Class FrmReportViewer
         Dim infoSaldo As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmdSaldo)
         If infoSaldo.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", infoSaldo.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
 
         Dim sDate As String
