@@ -96,6 +96,7 @@ Print_VBK_CONTRAKT_117I:
                     qi = BCCAS.Security.Sql.ExecuteQuery(cmSel)
                     If qi.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then
                         BCCAS.Message.Error("Ошибка при формировании отчёта.", qi.Error)
+                        _reportDocument.Dispose() : Exit Sub
                     End If
                     ' Each table is renamed to the name the report's main data expects, then moved
                     ' out of qi.DS. A DataTable can belong to only one DataSet, so adding it to ds
@@ -113,6 +114,7 @@ Print_VBK_CONTRAKT_117I:
                     qi = BCCAS.Security.Sql.ExecuteQuery(cmSel)
                     If qi.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then
                         BCCAS.Message.Error("Ошибка при формировании отчёта.", qi.Error)
+                        _reportDocument.Dispose() : Exit Sub
                     End If
                     qi.DT.TableName = "RAZRESH_SELECT"
                     dt = qi.DT
@@ -126,6 +128,7 @@ Print_VBK_CONTRAKT_117I:
                     qi = BCCAS.Security.Sql.ExecuteQuery(cmSel)
                     If qi.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then
                         BCCAS.Message.Error("Ошибка при формировании отчёта.", qi.Error)
+                        _reportDocument.Dispose() : Exit Sub
                     End If
                     qi.DT.TableName = "IN_PART_SELECT_BY_PS"
                     dt = qi.DT
@@ -143,6 +146,7 @@ Print_VBK_CONTRAKT_117I:
                     qiKontrakt = BCCAS.Security.Sql.ExecuteQuery(cmSel)
                     If qiKontrakt.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then
                         BCCAS.Message.Error("Ошибка при формировании отчёта.", qiKontrakt.Error)
+                        _reportDocument.Dispose() : Exit Sub
                     End If
 
                     cmSel = Current.Sql.NewSqlCommand("dbo.CRP_VBK_OPLATA", CommandType.StoredProcedure)
@@ -152,6 +156,7 @@ Print_VBK_CONTRAKT_117I:
                     qiOplata = BCCAS.Security.Sql.ExecuteQuery(cmSel)
                     If qiOplata.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then
                         BCCAS.Message.Error("Ошибка при формировании отчёта.", qiOplata.Error)
+                        _reportDocument.Dispose() : Exit Sub
                     End If
                     cmSel = Current.Sql.NewSqlCommand("dbo.CRP_VBK_OPLATA_ITOG", CommandType.StoredProcedure)
                     cmSel.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
@@ -160,6 +165,7 @@ Print_VBK_CONTRAKT_117I:
                     qiOplataItog = BCCAS.Security.Sql.ExecuteQuery(cmSel)
                     If qiOplataItog.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then
                         BCCAS.Message.Error("Ошибка при формировании отчёта.", qiOplataItog.Error)
+                        _reportDocument.Dispose() : Exit Sub
                     End If
                     cmSel = Current.Sql.NewSqlCommand("dbo.CRP_VBK_CONFIRM", CommandType.StoredProcedure)
                     cmSel.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
@@ -168,6 +174,7 @@ Print_VBK_CONTRAKT_117I:
                     qiConfirm = BCCAS.Security.Sql.ExecuteQuery(cmSel)
                     If qiConfirm.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then
                         BCCAS.Message.Error("Ошибка при формировании отчёта.", qiConfirm.Error)
+                        _reportDocument.Dispose() : Exit Sub
                     End If
                     cmSel = Current.Sql.NewSqlCommand("dbo.CRP_VBK_CONFIRM_ITOG_0105", CommandType.StoredProcedure)
                     cmSel.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
@@ -176,6 +183,7 @@ Print_VBK_CONTRAKT_117I:
                     qiConfirm0105 = BCCAS.Security.Sql.ExecuteQuery(cmSel)
                     If qiConfirm0105.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then
                         BCCAS.Message.Error("Ошибка при формировании отчёта.", qiConfirm0105.Error)
+                        _reportDocument.Dispose() : Exit Sub
                     End If
                     cmSel = Current.Sql.NewSqlCommand("dbo.CRP_VBK_CONFIRM_ITOG_1014", CommandType.StoredProcedure)
                     cmSel.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
@@ -184,6 +192,7 @@ Print_VBK_CONTRAKT_117I:
                     qiConfirm1014 = BCCAS.Security.Sql.ExecuteQuery(cmSel)
                     If qiConfirm1014.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then
                         BCCAS.Message.Error("Ошибка при формировании отчёта.", qiConfirm1014.Error)
+                        _reportDocument.Dispose() : Exit Sub
                     End If
                     cmSel = Current.Sql.NewSqlCommand("dbo.CRP_VBK_OBESPECH", CommandType.StoredProcedure)
                     cmSel.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
@@ -192,6 +201,7 @@ Print_VBK_CONTRAKT_117I:
                     qiObespech = BCCAS.Security.Sql.ExecuteQuery(cmSel)
                     If qiObespech.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then
                         BCCAS.Message.Error("Ошибка при формировании отчёта.", qiObespech.Error)
+                        _reportDocument.Dispose() : Exit Sub
                     End If
                     cmSel = Current.Sql.NewSqlCommand("dbo.CRP_VBK_OBESPECH_ITOG", CommandType.StoredProcedure)
                     cmSel.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
@@ -200,6 +210,7 @@ Print_VBK_CONTRAKT_117I:
                     qiObespechItog = BCCAS.Security.Sql.ExecuteQuery(cmSel)
                     If qiObespechItog.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then
                         BCCAS.Message.Error("Ошибка при формировании отчёта.", qiObespechItog.Error)
+                        _reportDocument.Dispose() : Exit Sub
                     End If
                     cmSel = Current.Sql.NewSqlCommand("dbo.CRP_VBK_REZERV", CommandType.StoredProcedure)
                     cmSel.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
@@ -208,6 +219,7 @@ Print_VBK_CONTRAKT_117I:
                     qiRezerv = BCCAS.Security.Sql.ExecuteQuery(cmSel)
                     If qiRezerv.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then
                         BCCAS.Message.Error("Ошибка при формировании отчёта.", qiRezerv.Error)
+                        _reportDocument.Dispose() : Exit Sub
                     End If
                     cmSel = Current.Sql.NewSqlCommand("dbo.CRP_VBK_KREDIT", CommandType.StoredProcedure)
                     cmSel.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
@@ -216,6 +228,7 @@ Print_VBK_CONTRAKT_117I:
                     qiKredit = BCCAS.Security.Sql.ExecuteQuery(cmSel)
                     If qiKredit.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then
                         BCCAS.Message.Error("Ошибка при формировании отчёта.", qiKredit.Error)
+                        _reportDocument.Dispose() : Exit Sub
                     End If
                     cmSel = Current.Sql.NewSqlCommand("dbo.CRP_VBK_KREDIT_ITOG", CommandType.StoredProcedure)
                     cmSel.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
@@ -224,6 +237,7 @@ Print_VBK_CONTRAKT_117I:
                     qiKreditItog = BCCAS.Security.Sql.ExecuteQuery(cmSel)
                     If qiKreditItog.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then
                         BCCAS.Message.Error("Ошибка при формировании отчёта.", qiKreditItog.Error)
+                        _reportDocument.Dispose() : Exit Sub
                     End If
 
                     cmSel = Current.Sql.NewSqlCommand("dbo.PS_SALDO", CommandType.StoredProcedure)
@@ -233,6 +247,7 @@ Print_VBK_CONTRAKT_117I:
                     qiSaldo = BCCAS.Security.Sql.ExecuteQuery(cmSel)
                     If qiSaldo.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then
                         BCCAS.Message.Error("Ошибка при формировании отчёта.", qiSaldo.Error)
+                        _reportDocument.Dispose() : Exit Sub
                     End If
 
                     ' Subreports are matched by their trimmed name, including the Cyrillic text
