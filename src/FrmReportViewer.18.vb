@@ -202,6 +202,7 @@ Partial Public Class FrmReportViewer
         Dim qi1 As ExecuteQueryInfo = Sql.ExecuteQuery(cmd1)
         If qi1.Status <> ExecuteCommandStatus.Success Then
             Message.Error("Ошибка при формировании отчёта.", qi1.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
         qi1.DT.TableName = "PS_SELECT_VIOLATIONS_173_19_1_3_PROC_NOT_AGR"
         dt = qi1.DT
@@ -309,6 +310,7 @@ Partial Public Class FrmReportViewer
         Dim qi1 As ExecuteQueryInfo = Sql.ExecuteQuery(cmd1)
         If qi1.Status <> ExecuteCommandStatus.Success Then
             Message.Error("Ошибка при формировании отчёта.", qi1.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
         qi1.DT.TableName = "PS_SELECT_VIOLATIONS_173_19_1_3_OSN_NOT_AGR"
         dt = qi1.DT
@@ -325,6 +327,7 @@ Partial Public Class FrmReportViewer
         Dim qi2 As ExecuteQueryInfo = Sql.ExecuteQuery(cmd2)
         If qi2.Status <> ExecuteCommandStatus.Success Then
             Message.Error("Ошибка при формировании отчёта.", qi2.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
 
         Dim cmd3 = Current.Sql.NewSqlCommand("dbo.PS_V_I_G_234_DETAILS", CommandType.StoredProcedure)
@@ -335,6 +338,7 @@ Partial Public Class FrmReportViewer
         Dim qi3 As ExecuteQueryInfo = Sql.ExecuteQuery(cmd3)
         If qi3.Status <> ExecuteCommandStatus.Success Then
             Message.Error("Ошибка при формировании отчёта.", qi3.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
 
         Dim cmd4 = Current.Sql.NewSqlCommand("dbo.PS_V_I_G_5_DETAILS", CommandType.StoredProcedure)
@@ -345,6 +349,7 @@ Partial Public Class FrmReportViewer
         Dim qi4 As ExecuteQueryInfo = Sql.ExecuteQuery(cmd4)
         If qi4.Status <> ExecuteCommandStatus.Success Then
             Message.Error("Ошибка при формировании отчёта.", qi4.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
 
         Dim cmd5 = Current.Sql.NewSqlCommand("dbo.PS_V_I_G_6_DETAILS", CommandType.StoredProcedure)
@@ -355,6 +360,7 @@ Partial Public Class FrmReportViewer
         Dim qi5 As ExecuteQueryInfo = Sql.ExecuteQuery(cmd5)
         If qi5.Status <> ExecuteCommandStatus.Success Then
             Message.Error("Ошибка при формировании отчёта.", qi5.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
 
         Dim subreport As CrystalDecisions.CrystalReports.Engine.ReportDocument
