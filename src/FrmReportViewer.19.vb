@@ -28,6 +28,7 @@ Partial Public Class FrmReportViewer
         Dim Result_PS As ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(Cmd_PS)
         If (Result_PS.Status <> ExecuteCommandStatus.OK) Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", Result_PS.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         ' A DataTable can belong to only one DataSet, so it is removed from the DataSet it came in
         ' before being added to DS; adding it first would throw. The TableName must match the
@@ -42,6 +43,7 @@ Partial Public Class FrmReportViewer
         Dim Result_NarushEnd As ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(Cmd_NarushEnd)
         If (Result_NarushEnd.Status <> ExecuteCommandStatus.OK) Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", Result_NarushEnd.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         DT = Result_NarushEnd.DT : Result_NarushEnd.DT.TableName = "PS_SELECT_VIOLATIONS_173_19_1_2_NOT_AGR" : Result_NarushEnd.DS.Tables.Remove(DT) : DS.Tables.Add(DT)
         ' The main report is bound only after both tables are in DS. The queries that follow are
@@ -56,6 +58,7 @@ Partial Public Class FrmReportViewer
         Dim Result_NarushEndSum As ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(Cmd_NarushEndSum)
         If (Result_NarushEndSum.Status <> ExecuteCommandStatus.OK) Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", Result_NarushEndSum.Error, "")
+            Report.Dispose() : Exit Sub
         End If
 
         Dim Cmd_234 As SqlClient.SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.PS_IV_II_G_234_DETAILS", CommandType.StoredProcedure)
@@ -66,6 +69,7 @@ Partial Public Class FrmReportViewer
         Dim Result_234 As ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(Cmd_234)
         If (Result_234.Status <> ExecuteCommandStatus.OK) Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", Result_234.Error, "")
+            Report.Dispose() : Exit Sub
         End If
 
         Dim Cmd_5 As SqlClient.SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.PS_IV_II_G_5_DETAILS", CommandType.StoredProcedure)
@@ -76,6 +80,7 @@ Partial Public Class FrmReportViewer
         Dim Result_5 As ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(Cmd_5)
         If (Result_5.Status <> ExecuteCommandStatus.OK) Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", Result_5.Error, "")
+            Report.Dispose() : Exit Sub
         End If
 
         Dim Cmd_6 As SqlClient.SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.PS_IV_II_G_6_DETAILS", CommandType.StoredProcedure)
@@ -86,6 +91,7 @@ Partial Public Class FrmReportViewer
         Dim Result_6 As ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(Cmd_6)
         If (Result_6.Status <> ExecuteCommandStatus.OK) Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", Result_6.Error, "")
+            Report.Dispose() : Exit Sub
         End If
 
         Dim Cmd_7 As SqlClient.SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.PS_IV_II_G_7_DETAILS", CommandType.StoredProcedure)
@@ -96,6 +102,7 @@ Partial Public Class FrmReportViewer
         Dim Result_7 As ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(Cmd_7)
         If (Result_7.Status <> ExecuteCommandStatus.OK) Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", Result_7.Error, "")
+            Report.Dispose() : Exit Sub
         End If
 
 
@@ -139,6 +146,7 @@ Partial Public Class FrmReportViewer
         Dim Result_PS As ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(Cmd_PS)
         If (Result_PS.Status <> ExecuteCommandStatus.OK) Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", Result_PS.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         DT = Result_PS.DT : Result_PS.DT.TableName = "PS_SELECT_BY_ID" : Result_PS.DS.Tables.Remove(DT) : DS.Tables.Add(DT)
 
@@ -150,6 +158,7 @@ Partial Public Class FrmReportViewer
         Dim Result_NarushEnd As ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(Cmd_NarushEnd)
         If (Result_NarushEnd.Status <> ExecuteCommandStatus.OK) Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", Result_NarushEnd.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         DT = Result_NarushEnd.DT : Result_NarushEnd.DT.TableName = "PS_SELECT_VIOLATIONS_173_19_1_1_NOT_AGR" : Result_NarushEnd.DS.Tables.Remove(DT) : DS.Tables.Add(DT)
         Report.SetDataSource(DS)
@@ -162,6 +171,7 @@ Partial Public Class FrmReportViewer
         Dim Result_NarushEndSum As ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(Cmd_NarushEndSum)
         If (Result_NarushEndSum.Status <> ExecuteCommandStatus.OK) Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", Result_NarushEndSum.Error, "")
+            Report.Dispose() : Exit Sub
         End If
 
         Dim Cmd_234 As SqlClient.SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.PS_IV_I_G_234_DETAILS", CommandType.StoredProcedure)
@@ -172,6 +182,7 @@ Partial Public Class FrmReportViewer
         Dim Result_234 As ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(Cmd_234)
         If (Result_234.Status <> ExecuteCommandStatus.OK) Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", Result_234.Error, "")
+            Report.Dispose() : Exit Sub
         End If
 
         Dim Cmd_5 As SqlClient.SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.PS_IV_I_G_5_DETAILS", CommandType.StoredProcedure)
@@ -182,6 +193,7 @@ Partial Public Class FrmReportViewer
         Dim Result_5 As ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(Cmd_5)
         If (Result_5.Status <> ExecuteCommandStatus.OK) Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", Result_5.Error, "")
+            Report.Dispose() : Exit Sub
         End If
 
         Dim Cmd_6 As SqlClient.SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.PS_IV_I_G_6_DETAILS", CommandType.StoredProcedure)
@@ -192,6 +204,7 @@ Partial Public Class FrmReportViewer
         Dim Result_6 As ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(Cmd_6)
         If (Result_6.Status <> ExecuteCommandStatus.OK) Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", Result_6.Error, "")
+            Report.Dispose() : Exit Sub
         End If
 
         For Each Subreport As ReportDocument In Report.Subreports
@@ -222,6 +235,7 @@ Partial Public Class FrmReportViewer
         Dim Result_PS As ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(Cmd_PS)
         If (Result_PS.Status <> ExecuteCommandStatus.OK) Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", Result_PS.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         ' This report binds a single table, so the table is passed directly. It does not need to
         ' move into a separate DataSet first.
@@ -241,6 +255,7 @@ Partial Public Class FrmReportViewer
         Dim Result_23 As ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(Cmd_23)
         If (Result_23.Status <> ExecuteCommandStatus.OK) Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", Result_23.Error, "")
+            Report.Dispose() : Exit Sub
         End If
 
         Dim Cmd_5 As SqlClient.SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.PRINT_WARN_PS_V_I_G_5_DETAILS", CommandType.StoredProcedure)
@@ -252,6 +267,7 @@ Partial Public Class FrmReportViewer
         Dim Result_5 As ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(Cmd_5)
         If (Result_5.Status <> ExecuteCommandStatus.OK) Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", Result_5.Error, "")
+            Report.Dispose() : Exit Sub
         End If
 
         Dim Cmd_6 As SqlClient.SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.PRINT_WARN_PS_V_I_G_6_DETAILS", CommandType.StoredProcedure)
@@ -263,6 +279,7 @@ Partial Public Class FrmReportViewer
         Dim Result_6 As ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(Cmd_6)
         If (Result_6.Status <> ExecuteCommandStatus.OK) Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", Result_6.Error, "")
+            Report.Dispose() : Exit Sub
         End If
 
         For Each Subreport As ReportDocument In Report.Subreports
