@@ -41,7 +41,7 @@ Partial Public Class FrmReportViewer
         ' Запускаем на выполнение
         Dim RESULT As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmd)
         ' Any status other than zero counts as a failed query and is reported to the user.
-        If RESULT.Status <> CType(0, BCCAS.Security.ExecuteCommandStatus) Then BCCAS.Message.Error("Ошибка при формировании отчёта.", RESULT.Error, "")
+        If RESULT.Status <> CType(0, BCCAS.Security.ExecuteCommandStatus) Then BCCAS.Message.Error("Ошибка при формировании отчёта.", RESULT.Error, "") : rpt_MAIN.Dispose() : Exit Sub
         ' Наименование ТАБЛИЦЫ ОБЯЗАНА совпадать с наименованием ХРАНИМОЙ ПРОЦЕДУРЫ
         RESULT.DT.TableName = "PS_SELECT_BY_ID"
         ' Передаём результат 
@@ -65,9 +65,9 @@ Partial Public Class FrmReportViewer
 
         ' Запускаем на выполнение
         Dim RESULT_2_4 As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmd_2_4)
-        ' Each detail query is checked on its own, so one failure reports an error without
-        ' stopping the remaining queries.
-        If RESULT_2_4.Status <> CType(0, BCCAS.Security.ExecuteCommandStatus) Then BCCAS.Message.Error("Ошибка при формировании отчёта.", RESULT_2_4.Error, "")
+        ' Each detail query is checked on its own: a failure reports an error, disposes the
+        ' report and stops.
+        If RESULT_2_4.Status <> CType(0, BCCAS.Security.ExecuteCommandStatus) Then BCCAS.Message.Error("Ошибка при формировании отчёта.", RESULT_2_4.Error, "") : rpt_MAIN.Dispose() : Exit Sub
 
         ' Информация о заполнении графы 5 "Зачислено в счёт ожидаемой суммы погашения процентных платежей" //
         Dim cmd_2_5 As SqlClient.SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.PRINT_WARN_PS_V_II_G_5_DETAILS", CommandType.StoredProcedure)
@@ -82,7 +82,7 @@ Partial Public Class FrmReportViewer
 
         ' Запускаем на выполнение
         Dim RESULT_2_5 As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmd_2_5)
-        If RESULT_2_5.Status <> CType(0, BCCAS.Security.ExecuteCommandStatus) Then BCCAS.Message.Error("Ошибка при формировании отчёта.", RESULT_2_5.Error, "")
+        If RESULT_2_5.Status <> CType(0, BCCAS.Security.ExecuteCommandStatus) Then BCCAS.Message.Error("Ошибка при формировании отчёта.", RESULT_2_5.Error, "") : rpt_MAIN.Dispose() : Exit Sub
 
         ' Информация о заполнении графы 6 "Сумма обязательств, исполненных иным способом" //
         Dim cmd_2_6 As SqlClient.SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.PRINT_WARN_PS_V_II_G_6_DETAILS", CommandType.StoredProcedure)
@@ -97,7 +97,7 @@ Partial Public Class FrmReportViewer
 
         ' Запускаем на выполнение
         Dim RESULT_2_6 As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmd_2_6)
-        If RESULT_2_6.Status <> CType(0, BCCAS.Security.ExecuteCommandStatus) Then BCCAS.Message.Error("Ошибка при формировании отчёта.", RESULT_2_6.Error, "")
+        If RESULT_2_6.Status <> CType(0, BCCAS.Security.ExecuteCommandStatus) Then BCCAS.Message.Error("Ошибка при формировании отчёта.", RESULT_2_6.Error, "") : rpt_MAIN.Dispose() : Exit Sub
 
         ' Возвращаемые значения из хранимых процедур: 
         ' cmd_2_4 >> RESULT_2_4
@@ -243,7 +243,7 @@ Partial Public Class FrmReportViewer
         cmd.Parameters.AddWithValue("@PS_ID", pPS_ID)
         ' Запускаем на выполнение
         Dim RESULT As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmd)
-        If RESULT.Status <> CType(0, BCCAS.Security.ExecuteCommandStatus) Then BCCAS.Message.Error("Ошибка при формировании отчёта.", RESULT.Error, "")
+        If RESULT.Status <> CType(0, BCCAS.Security.ExecuteCommandStatus) Then BCCAS.Message.Error("Ошибка при формировании отчёта.", RESULT.Error, "") : rpt_MAIN.Dispose() : Exit Sub
         ' Наименование ТАБЛИЦЫ ОБЯЗАНА совпадать с наименованием ХРАНИМОЙ ПРОЦЕДУРЫ
         RESULT.DT.TableName = "PS_SELECT_BY_ID"
         ' Передаём результат 
@@ -262,7 +262,7 @@ Partial Public Class FrmReportViewer
 
         ' Запускаем на выполнение
         Dim RESULT_1_4 As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmd_1_4)
-        If RESULT_1_4.Status <> CType(0, BCCAS.Security.ExecuteCommandStatus) Then BCCAS.Message.Error("Ошибка при формировании отчёта.", RESULT_1_4.Error, "")
+        If RESULT_1_4.Status <> CType(0, BCCAS.Security.ExecuteCommandStatus) Then BCCAS.Message.Error("Ошибка при формировании отчёта.", RESULT_1_4.Error, "") : rpt_MAIN.Dispose() : Exit Sub
 
         ' Информация о заполнении графы 5 "Получено в счёт погашения авансового платежа" //
         Dim cmd_1_5 As SqlClient.SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.PRINT_WARN_PS_IV_II_G_5_DETAILS", CommandType.StoredProcedure)
@@ -277,7 +277,7 @@ Partial Public Class FrmReportViewer
 
         ' Запускаем на выполнение
         Dim RESULT_1_5 As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmd_1_5)
-        If RESULT_1_5.Status <> CType(0, BCCAS.Security.ExecuteCommandStatus) Then BCCAS.Message.Error("Ошибка при формировании отчёта.", RESULT_1_5.Error, "")
+        If RESULT_1_5.Status <> CType(0, BCCAS.Security.ExecuteCommandStatus) Then BCCAS.Message.Error("Ошибка при формировании отчёта.", RESULT_1_5.Error, "") : rpt_MAIN.Dispose() : Exit Sub
 
         ' Информация о заполнении графы 6 "Возврат излишне полученных сумм" //
         Dim cmd_1_6 As SqlClient.SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.PRINT_WARN_PS_IV_II_G_6_DETAILS", CommandType.StoredProcedure)
@@ -292,7 +292,7 @@ Partial Public Class FrmReportViewer
 
         ' Запускаем на выполнение
         Dim RESULT_1_6 As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmd_1_6)
-        If RESULT_1_6.Status <> CType(0, BCCAS.Security.ExecuteCommandStatus) Then BCCAS.Message.Error("Ошибка при формировании отчёта.", RESULT_1_6.Error, "")
+        If RESULT_1_6.Status <> CType(0, BCCAS.Security.ExecuteCommandStatus) Then BCCAS.Message.Error("Ошибка при формировании отчёта.", RESULT_1_6.Error, "") : rpt_MAIN.Dispose() : Exit Sub
 
         ' Информация о заполнении графы 7 "Сумма обязательств по контракту, исполненных иным способом" //
         Dim cmd_1_7 As SqlClient.SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.PRINT_WARN_PS_IV_II_G_7_DETAILS", CommandType.StoredProcedure)
@@ -307,7 +307,7 @@ Partial Public Class FrmReportViewer
 
         ' Запускаем на выполнение
         Dim RESULT_1_7 As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmd_1_7)
-        If RESULT_1_7.Status <> CType(0, BCCAS.Security.ExecuteCommandStatus) Then BCCAS.Message.Error("Ошибка при формировании отчёта.", RESULT_1_7.Error, "")
+        If RESULT_1_7.Status <> CType(0, BCCAS.Security.ExecuteCommandStatus) Then BCCAS.Message.Error("Ошибка при формировании отчёта.", RESULT_1_7.Error, "") : rpt_MAIN.Dispose() : Exit Sub
 
 
         ' Возвращаемые значения из хранимых процедур: 
@@ -435,7 +435,7 @@ Partial Public Class FrmReportViewer
         cmd.Parameters.AddWithValue("@PS_ID", pPS_ID)
         ' Запускаем на выполнение
         Dim RESULT As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmd)
-        If RESULT.Status <> CType(0, BCCAS.Security.ExecuteCommandStatus) Then BCCAS.Message.Error("Ошибка при формировании отчёта.", RESULT.Error, "")
+        If RESULT.Status <> CType(0, BCCAS.Security.ExecuteCommandStatus) Then BCCAS.Message.Error("Ошибка при формировании отчёта.", RESULT.Error, "") : rpt_MAIN.Dispose() : Exit Sub
         ' Наименование ТАБЛИЦЫ ОБЯЗАНА совпадать с наименованием ХРАНИМОЙ ПРОЦЕДУРЫ
         RESULT.DT.TableName = "PS_SELECT_BY_ID"
         ' Передаём результат 
@@ -454,7 +454,7 @@ Partial Public Class FrmReportViewer
 
         ' Запускаем на выполнение
         Dim RESULT_1_4 As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmd_1_4)
-        If RESULT_1_4.Status <> CType(0, BCCAS.Security.ExecuteCommandStatus) Then BCCAS.Message.Error("Ошибка при формировании отчёта.", RESULT_1_4.Error, "")
+        If RESULT_1_4.Status <> CType(0, BCCAS.Security.ExecuteCommandStatus) Then BCCAS.Message.Error("Ошибка при формировании отчёта.", RESULT_1_4.Error, "") : rpt_MAIN.Dispose() : Exit Sub
 
         ' Информация о заполнении графы 5 "Зачислено в счёт ожидаемой суммы поступлений" //
         Dim cmd_1_5 As SqlClient.SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.PRINT_WARN_PS_IV_I_G_5_DETAILS", CommandType.StoredProcedure)
@@ -469,7 +469,7 @@ Partial Public Class FrmReportViewer
 
         ' Запускаем на выполнение
         Dim RESULT_1_5 As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmd_1_5)
-        If RESULT_1_5.Status <> CType(0, BCCAS.Security.ExecuteCommandStatus) Then BCCAS.Message.Error("Ошибка при формировании отчёта.", RESULT_1_5.Error, "")
+        If RESULT_1_5.Status <> CType(0, BCCAS.Security.ExecuteCommandStatus) Then BCCAS.Message.Error("Ошибка при формировании отчёта.", RESULT_1_5.Error, "") : rpt_MAIN.Dispose() : Exit Sub
 
         ' Информация о заполнении графы 6 "Сумма обязательств по контракту, исполненных иным способом" //
         Dim cmd_1_6 As SqlClient.SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.PRINT_WARN_PS_IV_I_G_6_DETAILS", CommandType.StoredProcedure)
@@ -484,7 +484,7 @@ Partial Public Class FrmReportViewer
 
         ' Запускаем на выполнение
         Dim RESULT_1_6 As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmd_1_6)
-        If RESULT_1_6.Status <> CType(0, BCCAS.Security.ExecuteCommandStatus) Then BCCAS.Message.Error("Ошибка при формировании отчёта.", RESULT_1_6.Error, "")
+        If RESULT_1_6.Status <> CType(0, BCCAS.Security.ExecuteCommandStatus) Then BCCAS.Message.Error("Ошибка при формировании отчёта.", RESULT_1_6.Error, "") : rpt_MAIN.Dispose() : Exit Sub
 
         ' Возвращаемые значения из хранимых процедур: 
         ' cmd_1_4 >> RESULT_1_4
