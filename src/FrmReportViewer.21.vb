@@ -76,7 +76,7 @@ Partial Public Class FrmReportViewer
 
         ' получение данных
         QI = BCCAS.Security.Sql.ExecuteQuery(Comm)
-        If QI.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then BCCAS.Message.Error("Ошибка при формировании отчёта.", QI.Error, "")
+        If QI.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then BCCAS.Message.Error("Ошибка при формировании отчёта.", QI.Error, "") : CrpObj.Dispose() : Exit Sub
         ' The table name should match the table the report was designed against, so SetDataSource
         ' can bind the rows to it.
         QI.DT.TableName = "CRP_WARNING_181_8_8"
@@ -176,7 +176,7 @@ Partial Public Class FrmReportViewer
 
         ' получение данных
         QI = BCCAS.Security.Sql.ExecuteQuery(Comm)
-        If QI.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then BCCAS.Message.Error("Ошибка при формировании отчёта.", QI.Error, "")
+        If QI.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then BCCAS.Message.Error("Ошибка при формировании отчёта.", QI.Error, "") : CrpObj.Dispose() : Exit Sub
         QI.DT.TableName = "CRP_WARNING_173_19_1_3_OSN"
 
         ' передача данных в отчёт
@@ -239,7 +239,7 @@ Partial Public Class FrmReportViewer
 
         ' получение данных
         QI = BCCAS.Security.Sql.ExecuteQuery(Comm)
-        If QI.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then BCCAS.Message.Error("Ошибка при формировании отчёта.", QI.Error, "")
+        If QI.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then BCCAS.Message.Error("Ошибка при формировании отчёта.", QI.Error, "") : CrpObj.Dispose() : Exit Sub
         QI.DT.TableName = "CRP_WARNING_173_19_1_3_PROC"
 
         ' передача данных в отчёт
@@ -297,7 +297,7 @@ Partial Public Class FrmReportViewer
 
         ' получение данных
         QI = BCCAS.Security.Sql.ExecuteQuery(Comm)
-        If QI.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then BCCAS.Message.Error("Ошибка при формировании отчёта.", QI.Error, "")
+        If QI.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then BCCAS.Message.Error("Ошибка при формировании отчёта.", QI.Error, "") : CrpObj.Dispose() : Exit Sub
         QI.DT.TableName = "CRP_WARNING_173_19_1_2"
 
         ' передача данных в отчёт
@@ -355,7 +355,7 @@ Partial Public Class FrmReportViewer
 
         ' получение данных
         QI = BCCAS.Security.Sql.ExecuteQuery(Comm)
-        If QI.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then BCCAS.Message.Error("Ошибка при формировании отчёта.", QI.Error, "")
+        If QI.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then BCCAS.Message.Error("Ошибка при формировании отчёта.", QI.Error, "") : CrpObj.Dispose() : Exit Sub
         QI.DT.TableName = "CRP_WARNING_173_19_1_1"
 
         ' передача данных в отчёт
