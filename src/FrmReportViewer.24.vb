@@ -20,6 +20,7 @@ Partial Public Class FrmReportViewer
         Dim iESQ As Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmSPR_VAL_OPR)
         If iESQ.Status <> 0 Then
             Message.Error("Ошибка при формировании отчёта.", iESQ.Error)
+            report.Dispose() : Exit Sub
         End If
         ' The table name is set before binding so that it matches the table the report layout was
         ' designed against.
@@ -35,6 +36,7 @@ Partial Public Class FrmReportViewer
         iESQ_SIGN.DT.TableName = "SPR_VAL_OPR_SELECT_SIGN"
         If iESQ_SIGN.Status <> 0 Then
             Message.Error("Ошибка при формировании отчёта.", iESQ_SIGN.Error)
+            report.Dispose() : Exit Sub
         End If
 
         Dim cmVAL_OPR_SELECT_LISTUK As SqlClient.SqlCommand = Current.Sql.NewSqlCommand("dbo.SPR_VAL_OPR_SELECT_BY_ID", CommandType.StoredProcedure)
@@ -47,6 +49,7 @@ Partial Public Class FrmReportViewer
         iESQ_LISTUK.DT.TableName = "SPR_VAL_OPR_SELECT_BY_ID"
         If iESQ_LISTUK.Status <> 0 Then
             Message.Error("Ошибка при формировании отчёта.", iESQ_LISTUK.Error)
+            report.Dispose() : Exit Sub
         End If
 
         Dim subreport As CrystalDecisions.CrystalReports.Engine.ReportDocument
@@ -220,6 +223,7 @@ Partial Public Class FrmReportViewer
         Dim iESQ As Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmSPR_VAL_OPR)
         If iESQ.Status <> 0 Then
             Message.Error("Ошибка при формировании отчёта.", iESQ.Error)
+            report.Dispose() : Exit Sub
         End If
         iESQ.DT.TableName = "SPR_VAL_OPR_SELECT_BY_ID"
         report.SetDataSource(iESQ.DT)
@@ -233,6 +237,7 @@ Partial Public Class FrmReportViewer
         iESQ_SIGN.DT.TableName = "SPR_VAL_OPR_SELECT_SIGN"
         If iESQ_SIGN.Status <> 0 Then
             Message.Error("Ошибка при формировании отчёта.", iESQ_SIGN.Error)
+            report.Dispose() : Exit Sub
         End If
 
         Dim subreport As CrystalDecisions.CrystalReports.Engine.ReportDocument
@@ -360,6 +365,7 @@ Partial Public Class FrmReportViewer
         Dim iESQ As Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmpodtverzhdenie)
         If iESQ.Status <> 0 Then
             Message.Error("Ошибка при формировании отчёта.", iESQ.Error)
+            report.Dispose() : Exit Sub
         End If
         iESQ.DT.TableName = "SPR_CONFIRM_SELECT_PD_OTCHET"
         report.SetDataSource(iESQ.DT)
@@ -399,6 +405,7 @@ Partial Public Class FrmReportViewer
         Dim iESQ As Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmdouble_gtd_dif_ps)
         If iESQ.Status <> 0 Then
             Message.Error("Ошибка при формировании отчёта.", iESQ.Error)
+            report.Dispose() : Exit Sub
         End If
         iESQ.DT.TableName = "SPR_CONFIRM_SELECT_DOUBLE_GTD_DIF_PS"
         report.SetDataSource(iESQ.DT)
@@ -452,6 +459,7 @@ Partial Public Class FrmReportViewer
         Dim iESQ As Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmdouble_gtd)
         If iESQ.Status <> 0 Then
             Message.Error("Ошибка при формировании отчёта.", iESQ.Error)
+            report.Dispose() : Exit Sub
         End If
         iESQ.DT.TableName = "SPR_CONFIRM_SELECT_DOUBLE_GTD"
         report.SetDataSource(iESQ.DT)
