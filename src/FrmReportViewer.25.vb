@@ -36,7 +36,7 @@ Partial Public Class FrmReportViewer
     Dim qi As ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmd)
 
     If (qi.Status <> ExecuteCommandStatus.Success) Then _
-      BCCAS.Message.Error("Ошибка при формировании отчёта.", qi.Error, "")
+      BCCAS.Message.Error("Ошибка при формировании отчёта.", qi.Error, "") : rpt.Dispose() : Exit Sub
 
     ' Set the table name before SetDataSource so the data binds to the report table of that name.
     qi.DT.TableName = "SPR_CONFIRM_SELECT_DOUBLE"
@@ -104,7 +104,7 @@ Partial Public Class FrmReportViewer
     Dim qi As ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmd)
 
     If (qi.Status <> ExecuteCommandStatus.Success) Then _
-      BCCAS.Message.Error("Ошибка при формировании отчёта.", qi.Error, "")
+      BCCAS.Message.Error("Ошибка при формировании отчёта.", qi.Error, "") : rpt.Dispose() : Exit Sub
 
     qi.DT.TableName = "SPR_CONFIRM_SELECT_BY_ID"
     rpt.SetDataSource(qi.DT)
@@ -120,7 +120,7 @@ Partial Public Class FrmReportViewer
     qsign.DT.TableName = "SPR_CONFIRM_SELECT_SIGN"
 
     If (qsign.Status <> ExecuteCommandStatus.Success) Then _
-      BCCAS.Message.Error("Ошибка при формировании отчёта.", qsign.Error, "")
+      BCCAS.Message.Error("Ошибка при формировании отчёта.", qsign.Error, "") : rpt.Dispose() : Exit Sub
 #End Region
 
 #Region "Примечание"
@@ -135,7 +135,7 @@ Partial Public Class FrmReportViewer
     qnote.DT.TableName = "SPR_CONFIRM_SELECT_BY_ID"
 
     If (qnote.Status <> ExecuteCommandStatus.Success) Then _
-      BCCAS.Message.Error("Ошибка при формировании отчёта.", qnote.Error, "")
+      BCCAS.Message.Error("Ошибка при формировании отчёта.", qnote.Error, "") : rpt.Dispose() : Exit Sub
 #End Region
 
 #Region "ЭП"
@@ -269,7 +269,7 @@ Partial Public Class FrmReportViewer
     Dim qi As ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(cmd)
 
     If (qi.Status <> ExecuteCommandStatus.Success) Then _
-      BCCAS.Message.Error("Ошибка при формировании отчёта.", qi.Error, "")
+      BCCAS.Message.Error("Ошибка при формировании отчёта.", qi.Error, "") : rpt.Dispose() : Exit Sub
 
     qi.DT.TableName = "SPR_CONFIRM_SELECT_BY_ID"
     rpt.SetDataSource(qi.DT)
@@ -285,7 +285,7 @@ Partial Public Class FrmReportViewer
     qsign.DT.TableName = "SPR_CONFIRM_SELECT_SIGN"
 
     If (qsign.Status <> ExecuteCommandStatus.Success) Then _
-      BCCAS.Message.Error("Ошибка при формировании отчёта.", qsign.Error, "")
+      BCCAS.Message.Error("Ошибка при формировании отчёта.", qsign.Error, "") : rpt.Dispose() : Exit Sub
 #End Region
 
 #Region "Примечание"
@@ -298,7 +298,7 @@ Partial Public Class FrmReportViewer
     qnote.DT.TableName = "SPR_CONFIRM_SELECT_BY_ID"
 
     If (qnote.Status <> ExecuteCommandStatus.Success) Then _
-      BCCAS.Message.Error("Ошибка при формировании отчёта.", qnote.Error, "")
+      BCCAS.Message.Error("Ошибка при формировании отчёта.", qnote.Error, "") : rpt.Dispose() : Exit Sub
 #End Region
 
 #Region "ЭП"
