@@ -37,7 +37,7 @@ Partial Public Class FrmReportViewer
         SqlCmd.Parameters.AddWithValue("@PS_ID", CInt(PS_ID))
         SqlCmd.Parameters.AddWithValue("@SPR_ID", CInt(SPR_ID))
         Dim QI As ExecuteQueryInfo = Sql.ExecuteQuery(SqlCmd)
-        If QI.Status <> Security.ExecuteCommandStatus.Success Then Message.Error("Ошибка при формировании отчёта.", QI.Error)
+        If QI.Status <> Security.ExecuteCommandStatus.Success Then Message.Error("Ошибка при формировании отчёта.", QI.Error) : Report.Dispose() : Exit Sub
         ' The table name is set before SetDataSource so that it matches the table name the report
         ' layout was built against.
         QI.DT.TableName = "SPR_CONFIRM_SELECT_BY_ID"
@@ -51,7 +51,7 @@ Partial Public Class FrmReportViewer
         SqlCmd1.Parameters.AddWithValue("@SPR_ID", CInt(SPR_ID))
         Dim QI1 As ExecuteQueryInfo = Sql.ExecuteQuery(SqlCmd1)
         QI1.DT.TableName = "SPR_CONFIRM_SELECT_SIGN"
-        If QI1.Status <> Security.ExecuteCommandStatus.Success Then Message.Error("Ошибка при формировании отчёта.", QI1.Error)
+        If QI1.Status <> Security.ExecuteCommandStatus.Success Then Message.Error("Ошибка при формировании отчёта.", QI1.Error) : Report.Dispose() : Exit Sub
 
         Dim ReportSub As ReportDocument
         ' Subreports are matched by their trimmed name. If the subreport is renamed in the layout,
@@ -133,7 +133,7 @@ Partial Public Class FrmReportViewer
         SqlCmd.Parameters.AddWithValue("@DOG_ID", FrmOTCHET_RASPRED.DOG_ID)
         SqlCmd.Parameters.AddWithValue("@RASPRED", FrmOTCHET_RASPRED.RASPRED)
         Dim QI As ExecuteQueryInfo = Sql.ExecuteQuery(SqlCmd)
-        If QI.Status <> Security.ExecuteCommandStatus.Success Then Message.Error("Ошибка при формировании отчёта.", QI.Error)
+        If QI.Status <> Security.ExecuteCommandStatus.Success Then Message.Error("Ошибка при формировании отчёта.", QI.Error) : Report.Dispose() : Exit Sub
         QI.DT.TableName = sSPROC
         Report.SetDataSource(QI.DT)
 
@@ -168,7 +168,7 @@ Partial Public Class FrmReportViewer
         SqlCmd.Parameters.AddWithValue("@DOG_ID", FrmOTCHET_RASPRED.DOG_ID)
         SqlCmd.Parameters.AddWithValue("@RASPRED", FrmOTCHET_RASPRED.RASPRED)
         Dim QI As ExecuteQueryInfo = Sql.ExecuteQuery(SqlCmd)
-        If QI.Status <> Security.ExecuteCommandStatus.Success Then Message.Error("Ошибка при формировании отчёта.", QI.Error)
+        If QI.Status <> Security.ExecuteCommandStatus.Success Then Message.Error("Ошибка при формировании отчёта.", QI.Error) : Report.Dispose() : Exit Sub
         QI.DT.TableName = sSPROC
         Report.SetDataSource(QI.DT)
 
@@ -206,7 +206,7 @@ Partial Public Class FrmReportViewer
         SqlCmd.Parameters.AddWithValue("@DOG_ID", FrmOTCHET_RASPRED.DOG_ID)
         SqlCmd.Parameters.AddWithValue("@RASPRED", FrmOTCHET_RASPRED.RASPRED)
         Dim QI As ExecuteQueryInfo = Sql.ExecuteQuery(SqlCmd)
-        If QI.Status <> Security.ExecuteCommandStatus.Success Then Message.Error("Ошибка при формировании отчёта.", QI.Error)
+        If QI.Status <> Security.ExecuteCommandStatus.Success Then Message.Error("Ошибка при формировании отчёта.", QI.Error) : Report.Dispose() : Exit Sub
         QI.DT.TableName = sSPROC
         Report.SetDataSource(QI.DT)
 
@@ -240,7 +240,7 @@ Partial Public Class FrmReportViewer
         SqlCmd.Parameters.AddWithValue("@DOG_ID", FrmOTCHET_RASPRED.DOG_ID)
         SqlCmd.Parameters.AddWithValue("@RASPRED", FrmOTCHET_RASPRED.RASPRED)
         Dim QI As ExecuteQueryInfo = Sql.ExecuteQuery(SqlCmd)
-        If QI.Status <> Security.ExecuteCommandStatus.Success Then Message.Error("Ошибка при формировании отчёта.", QI.Error)
+        If QI.Status <> Security.ExecuteCommandStatus.Success Then Message.Error("Ошибка при формировании отчёта.", QI.Error) : Report.Dispose() : Exit Sub
         QI.DT.TableName = sSPROC
         Report.SetDataSource(QI.DT)
 
@@ -317,7 +317,7 @@ Partial Public Class FrmReportViewer
         End If
 
         Dim QI As ExecuteQueryInfo = Sql.ExecuteQuery(SqlCmd)
-        If QI.Status <> Security.ExecuteCommandStatus.Success Then Message.Error("Ошибка при формировании отчёта.", QI.Error)
+        If QI.Status <> Security.ExecuteCommandStatus.Success Then Message.Error("Ошибка при формировании отчёта.", QI.Error) : Report.Dispose() : Exit Sub
         QI.DT.TableName = "PS_LIST_ZADOL"
 
         Report.SetDataSource(QI.DT)
@@ -404,7 +404,7 @@ Partial Public Class FrmReportViewer
         SqlCmd.Parameters.AddWithValue("@PRIZ_138", "2")
 
         Dim QI As ExecuteQueryInfo = Sql.ExecuteQuery(SqlCmd)
-        If QI.Status <> Security.ExecuteCommandStatus.Success Then Message.Error("Ошибка при формировании отчёта.", QI.Error)
+        If QI.Status <> Security.ExecuteCommandStatus.Success Then Message.Error("Ошибка при формировании отчёта.", QI.Error) : Report.Dispose() : Exit Sub
         QI.DT.TableName = "PS_TO_CLOSE"
 
         Report.SetDataSource(QI.DT)
