@@ -153,11 +153,12 @@ Partial Public Class FrmReportViewer
         ' callers must supply one.
         MyCommand.Parameters.AddWithValue("@D_CALC", BCCAS.Convert.Date.FromString(sD_CALC, "dd.MM.yyyy"))
 
-        ' A non-zero status only shows the message. Execution carries on, and the lines below
-        ' still use MyInfo.DT.
+        ' A non-zero status shows the message, and the report is then disposed and the method
+        ' stops before the lines below use MyInfo.DT.
         Dim MyInfo As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(MyCommand)
         If MyInfo.Status <> 0 Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", MyInfo.Error)
+            rpt.Dispose() : Exit Sub
         End If
         ' The table is named after the procedure so it lines up with the table the report layout
         ' was designed against.
@@ -233,6 +234,7 @@ Partial Public Class FrmReportViewer
         MyInfo = BCCAS.Security.Sql.ExecuteQuery(MyCommand)
         If MyInfo.Status <> 0 Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", MyInfo.Error)
+            rpt.Dispose() : Exit Sub
         End If
         MyInfo.DT.TableName = "PS_SELECT_BY_ID"
         rpt.SetDataSource(MyInfo.DT)
@@ -245,6 +247,7 @@ Partial Public Class FrmReportViewer
         Dim MyInfo_0 As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(MyCommand)
         If MyInfo_0.Status <> 0 Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", MyInfo_0.Error)
+            rpt.Dispose() : Exit Sub
         End If
 
         'Увеличение сумм в иностранной валюте 1
@@ -255,6 +258,7 @@ Partial Public Class FrmReportViewer
         Dim MyInfo_1 As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(MyCommand)
         If MyInfo_1.Status <> 0 Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", MyInfo_1.Error)
+            rpt.Dispose() : Exit Sub
         End If
 
         'Уменьшение сумм в иностранной валюте 2
@@ -265,6 +269,7 @@ Partial Public Class FrmReportViewer
         Dim MyInfo_2 As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(MyCommand)
         If MyInfo_2.Status <> 0 Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", MyInfo_2.Error)
+            rpt.Dispose() : Exit Sub
         End If
 
         'Увеличение сумм в рублевом эквиваленте 3
@@ -275,6 +280,7 @@ Partial Public Class FrmReportViewer
         Dim MyInfo_3 As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(MyCommand)
         If MyInfo_3.Status <> 0 Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", MyInfo_3.Error)
+            rpt.Dispose() : Exit Sub
         End If
 
         'Уменьшение сумм в рублевом эквиваленте 4
@@ -285,6 +291,7 @@ Partial Public Class FrmReportViewer
         Dim MyInfo_4 As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(MyCommand)
         If MyInfo_4.Status <> 0 Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", MyInfo_4.Error)
+            rpt.Dispose() : Exit Sub
         End If
 
         'Уменьшение сумм в рублевом эквиваленте 5
@@ -295,6 +302,7 @@ Partial Public Class FrmReportViewer
         Dim MyInfo_5 As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(MyCommand)
         If MyInfo_5.Status <> 0 Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", MyInfo_5.Error)
+            rpt.Dispose() : Exit Sub
         End If
 
         'Увеличение сумм в рублевом эквиваленте 6
@@ -305,6 +313,7 @@ Partial Public Class FrmReportViewer
         Dim MyInfo_6 As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(MyCommand)
         If MyInfo_6.Status <> 0 Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", MyInfo_6.Error)
+            rpt.Dispose() : Exit Sub
         End If
 
         'Нарушения I 7
@@ -315,6 +324,7 @@ Partial Public Class FrmReportViewer
         Dim MyInfo_7 As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(MyCommand)
         If MyInfo_7.Status <> 0 Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", MyInfo_7.Error)
+            rpt.Dispose() : Exit Sub
         End If
 
         'Нарушения II 8
@@ -325,6 +335,7 @@ Partial Public Class FrmReportViewer
         Dim MyInfo_8 As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(MyCommand)
         If MyInfo_8.Status <> 0 Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", MyInfo_8.Error)
+            rpt.Dispose() : Exit Sub
         End If
 
         'Задолженность
@@ -337,6 +348,7 @@ Partial Public Class FrmReportViewer
         Dim MyInfo_9 As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(MyCommand)
         If MyInfo_9.Status <> 0 Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", MyInfo_9.Error)
+            rpt.Dispose() : Exit Sub
         End If
 
         ' Subreports are matched by trimmed name. A subreport whose name is not listed below gets
