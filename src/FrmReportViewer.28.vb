@@ -58,63 +58,63 @@ Partial Public Class FrmReportViewer
         Cmd.Parameters.AddWithValue("@RESIDENT_ID", RESIDENT_ID)
         Cmd.Parameters.AddWithValue("@PS_ID", PS_ID)
         Sub_Result = Sql.ExecuteQuery(Cmd)
-        If Sub_Result.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", Sub_Result.Error, "")
+        If Sub_Result.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", Sub_Result.Error, "") : rpt.Dispose() : Exit Sub
 
         Cmd = NewSqlCommand("dbo.CRP_VBK_OPLATA", CommandType.StoredProcedure)
         Cmd.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
         Cmd.Parameters.AddWithValue("@RESIDENT_ID", RESIDENT_ID)
         Cmd.Parameters.AddWithValue("@PS_ID", PS_ID)
         InResult = Sql.ExecuteQuery(Cmd)
-        If InResult.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", InResult.Error, "")
+        If InResult.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", InResult.Error, "") : rpt.Dispose() : Exit Sub
 
         Cmd = NewSqlCommand("dbo.CRP_VBK_OPLATA_ITOG", CommandType.StoredProcedure)
         Cmd.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
         Cmd.Parameters.AddWithValue("@RESIDENT_ID", RESIDENT_ID)
         Cmd.Parameters.AddWithValue("@PS_ID", PS_ID)
         InItogResult = Sql.ExecuteQuery(Cmd)
-        If InItogResult.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", InItogResult.Error, "")
+        If InItogResult.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", InItogResult.Error, "") : rpt.Dispose() : Exit Sub
 
         Cmd = NewSqlCommand("dbo.CRP_VBK_OPLATA", CommandType.StoredProcedure)
         Cmd.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
         Cmd.Parameters.AddWithValue("@RESIDENT_ID", RESIDENT_ID)
         Cmd.Parameters.AddWithValue("@PS_ID", PS_ID)
         OutResult = Sql.ExecuteQuery(Cmd)
-        If OutResult.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", OutResult.Error, "")
+        If OutResult.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", OutResult.Error, "") : rpt.Dispose() : Exit Sub
 
         Cmd = NewSqlCommand("dbo.CRP_VBK_OPLATA_ITOG", CommandType.StoredProcedure)
         Cmd.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
         Cmd.Parameters.AddWithValue("@RESIDENT_ID", RESIDENT_ID)
         Cmd.Parameters.AddWithValue("@PS_ID", PS_ID)
         OutItogResult = Sql.ExecuteQuery(Cmd)
-        If OutItogResult.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", OutItogResult.Error, "")
+        If OutItogResult.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", OutItogResult.Error, "") : rpt.Dispose() : Exit Sub
 
         Cmd = NewSqlCommand("dbo.CRP_LIST_CONFIRM_PLUS", CommandType.StoredProcedure)
         Cmd.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
         Cmd.Parameters.AddWithValue("@RESIDENT_ID", RESIDENT_ID)
         Cmd.Parameters.AddWithValue("@PS_ID", PS_ID)
         PlusResult = Sql.ExecuteQuery(Cmd)
-        If PlusResult.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", PlusResult.Error, "")
+        If PlusResult.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", PlusResult.Error, "") : rpt.Dispose() : Exit Sub
 
         Cmd = NewSqlCommand("dbo.CRP_LIST_CONFIRM_PLUS_ITOG", CommandType.StoredProcedure)
         Cmd.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
         Cmd.Parameters.AddWithValue("@RESIDENT_ID", RESIDENT_ID)
         Cmd.Parameters.AddWithValue("@PS_ID", PS_ID)
         PlusItogResult = Sql.ExecuteQuery(Cmd)
-        If PlusItogResult.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", PlusItogResult.Error, "")
+        If PlusItogResult.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", PlusItogResult.Error, "") : rpt.Dispose() : Exit Sub
 
         Cmd = NewSqlCommand("dbo.CRP_LIST_CONFIRM_MINUS", CommandType.StoredProcedure)
         Cmd.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
         Cmd.Parameters.AddWithValue("@RESIDENT_ID", RESIDENT_ID)
         Cmd.Parameters.AddWithValue("@PS_ID", PS_ID)
         MinusResult = Sql.ExecuteQuery(Cmd)
-        If MinusResult.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", MinusResult.Error, "")
+        If MinusResult.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", MinusResult.Error, "") : rpt.Dispose() : Exit Sub
 
         Cmd = NewSqlCommand("dbo.CRP_LIST_CONFIRM_MINUS_ITOG", CommandType.StoredProcedure)
         Cmd.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
         Cmd.Parameters.AddWithValue("@RESIDENT_ID", RESIDENT_ID)
         Cmd.Parameters.AddWithValue("@PS_ID", PS_ID)
         MinusItogResult = Sql.ExecuteQuery(Cmd)
-        If MinusItogResult.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", MinusItogResult.Error, "")
+        If MinusItogResult.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", MinusItogResult.Error, "") : rpt.Dispose() : Exit Sub
 
         Cmd = NewSqlCommand("dbo.PS_SALDO_138", CommandType.StoredProcedure)
         Cmd.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
@@ -124,21 +124,21 @@ Partial Public Class FrmReportViewer
         ' whose value is Nothing, and the call would then lack @D_CALC.
         Cmd.Parameters.AddWithValue("@D_CALC", DBNull.Value)
         SaldoResult = Sql.ExecuteQuery(Cmd)
-        If SaldoResult.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", SaldoResult.Error, "")
+        If SaldoResult.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", SaldoResult.Error, "") : rpt.Dispose() : Exit Sub
 
         Cmd = NewSqlCommand("dbo.VIOLATIONS_173_19_1_1_SELECT", CommandType.StoredProcedure)
         Cmd.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
         Cmd.Parameters.AddWithValue("@RESIDENT_ID", RESIDENT_ID)
         Cmd.Parameters.AddWithValue("@PS_ID", PS_ID)
         Violations1Result = Sql.ExecuteQuery(Cmd)
-        If Violations1Result.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", Violations1Result.Error, "")
+        If Violations1Result.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", Violations1Result.Error, "") : rpt.Dispose() : Exit Sub
 
         Cmd = NewSqlCommand("dbo.VIOLATIONS_173_19_1_2_SELECT", CommandType.StoredProcedure)
         Cmd.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
         Cmd.Parameters.AddWithValue("@RESIDENT_ID", RESIDENT_ID)
         Cmd.Parameters.AddWithValue("@PS_ID", PS_ID)
         Violations2Result = Sql.ExecuteQuery(Cmd)
-        If Violations2Result.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", Violations2Result.Error, "")
+        If Violations2Result.Status Then BCCAS.Message.Error("Ошибка при формировании отчёта.", Violations2Result.Error, "") : rpt.Dispose() : Exit Sub
 
         ' Subreports are matched by their trimmed name. A subreport renamed in the report designer
         ' matches no case below and is silently left unbound here.
