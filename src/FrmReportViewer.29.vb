@@ -104,6 +104,7 @@ Partial Public Class FrmReportViewer
         Q_Subreport = BCCAS.Security.Sql.ExecuteQuery(CMD)
         If Q_Subreport.Status <> 0 Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", Q_Subreport.Error, "")
+            OB_REZ.Dispose() : Exit Sub
         End If
         ' The same naming rule applies to the subreport, which expects the table name
         ' OTCHET_PS_ITOGI.
