@@ -53,6 +53,7 @@ Partial Public Class FrmReportViewer
         Dim InfoNerezident As ExecuteQueryInfo = Sql.ExecuteQuery(SqlCmd)
         If InfoNerezident.Status <> 0 Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", InfoNerezident.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         '-----------------------------------------------------------------------------------
         'п.4.4.Перевод
@@ -63,6 +64,7 @@ Partial Public Class FrmReportViewer
         Dim InfoPerevod As ExecuteQueryInfo = Sql.ExecuteQuery(SqlCmd)
         If InfoPerevod.Status <> 0 Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", InfoPerevod.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         '-----------------------------------------------------------------------------------
         'п.5
@@ -77,6 +79,7 @@ Partial Public Class FrmReportViewer
         Dim InfoMod As ExecuteQueryInfo = Sql.ExecuteQuery(SqlCmd)
         If InfoMod.Status <> 0 Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", InfoMod.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         '-----------------------------------------------------------------------------------
         '-----------------------------------------------------------------------------------
@@ -252,6 +255,7 @@ Partial Public Class FrmReportViewer
         Dim InfoNerezident As ExecuteQueryInfo = Sql.ExecuteQuery(SqlCmd)
         If InfoNerezident.Status <> 0 Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", InfoNerezident.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         '-----------------------------------------------------------------------------------
         'п.4.4.Перевод
@@ -262,6 +266,7 @@ Partial Public Class FrmReportViewer
         Dim InfoPerevod As ExecuteQueryInfo = Sql.ExecuteQuery(SqlCmd)
         If InfoPerevod.Status <> 0 Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", InfoPerevod.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         '-----------------------------------------------------------------------------------
         'п.5
@@ -275,6 +280,7 @@ Partial Public Class FrmReportViewer
         Dim InfoMod As ExecuteQueryInfo = Sql.ExecuteQuery(SqlCmd)
         If InfoMod.Status <> 0 Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", InfoMod.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         '-----------------------------------------------------------------------------------
         'п.9.2.Сведения о сумме и сроках привлечения (предоставления) траншей по кредитному договору
@@ -285,6 +291,7 @@ Partial Public Class FrmReportViewer
         Dim InfoTransh As ExecuteQueryInfo = Sql.ExecuteQuery(SqlCmd)
         If InfoTransh.Status <> 0 Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", InfoTransh.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         '-----------------------------------------------------------------------------------
         'п.9.4-5.Сведения об изменениях условий кредитного договора по плану срочности в связи с досрочным частично возвратом кредита
@@ -295,6 +302,7 @@ Partial Public Class FrmReportViewer
         Dim InfoGrafic As ExecuteQueryInfo = Sql.ExecuteQuery(SqlCmd)
         If InfoGrafic.Status <> 0 Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", InfoGrafic.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         '-----------------------------------------------------------------------------------
         'п.9.5-5.Сведения об уступке прав требования по договору займа (банковского кредита) по договорам уступки прав требования, заключаемым банками с российскими юридическими лицами
@@ -305,6 +313,7 @@ Partial Public Class FrmReportViewer
         Dim InfoZaim As ExecuteQueryInfo = Sql.ExecuteQuery(SqlCmd)
         If InfoZaim.Status <> 0 Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", InfoZaim.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         '-----------------------------------------------------------------------------------
         Dim r As ReportDocument
