@@ -67,6 +67,7 @@ Partial Public Class FrmReportViewer
         Dim qi_1 As ExecuteQueryInfo = Sql.ExecuteQuery(cmd_1)
         If qi_1.Status Then
             Message.Error("Ошибка при формировании отчёта.", qi_1.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
 
         '--------------------------------------
@@ -80,6 +81,7 @@ Partial Public Class FrmReportViewer
         Dim qi12 As ExecuteQueryInfo = Sql.ExecuteQuery(cmd12i)
         If qi12.Status Then
             Message.Error("Ошибка при формировании отчёта.", qi12.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
 
         '--------------------------------------
@@ -96,6 +98,7 @@ Partial Public Class FrmReportViewer
         Dim qi13 As ExecuteQueryInfo = Sql.ExecuteQuery(cmd13i)
         If qi13.Status Then
             Message.Error("Ошибка при формировании отчёта.", qi13.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
 
         '--------------------------------------
@@ -109,6 +112,7 @@ Partial Public Class FrmReportViewer
         Dim qi14 As ExecuteQueryInfo = Sql.ExecuteQuery(cmd14i)
         If qi14.Status Then
             Message.Error("Ошибка при формировании отчёта.", qi14.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
 
         '------------------------------------------
@@ -122,6 +126,7 @@ Partial Public Class FrmReportViewer
         Dim qi21 As ExecuteQueryInfo = Sql.ExecuteQuery(cmd21i)
         If qi21.Status Then
             Message.Error("Ошибка при формировании отчёта.", qi21.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
 
         Dim cmd2100 As System.Data.SqlClient.SqlCommand = Current.Sql.NewSqlCommand("dbo.ZAIM_SELECT", CommandType.StoredProcedure)
@@ -135,6 +140,7 @@ Partial Public Class FrmReportViewer
         If qi210.Status Then
 
             Message.Error("Ошибка при формировании отчёта.", qi210.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
 
         '----------------------------------------
@@ -317,6 +323,7 @@ Partial Public Class FrmReportViewer
         Dim qi As ExecuteQueryInfo = Sql.ExecuteQuery(cmd)
         If qi.Status Then
             Message.Error("Ошибка при формировании отчёта.", qi.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
         qi.DT.TableName = "PS_SELECT_PRINT"
 
@@ -332,6 +339,7 @@ Partial Public Class FrmReportViewer
         Dim qi_1 As ExecuteQueryInfo = Sql.ExecuteQuery(cmd_1)
         If qi_1.Status Then
             Message.Error("Ошибка при формировании отчёта.", qi_1.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
 
         Dim cmd12i As System.Data.SqlClient.SqlCommand = Current.Sql.NewSqlCommand("dbo.PS_PEREVOD_SELECT ", CommandType.StoredProcedure)
@@ -343,6 +351,7 @@ Partial Public Class FrmReportViewer
         Dim qi12 As ExecuteQueryInfo = Sql.ExecuteQuery(cmd12i)
         If qi12.Status Then
             Message.Error("Ошибка при формировании отчёта.", qi12.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
 
         Dim cmd13i As System.Data.SqlClient.SqlCommand = Current.Sql.NewSqlCommand("dbo.PS_MOD_SELECT_PRINT_138I ", CommandType.StoredProcedure)
@@ -355,6 +364,7 @@ Partial Public Class FrmReportViewer
         Dim qi13 As ExecuteQueryInfo = Sql.ExecuteQuery(cmd13i)
         If qi13.Status Then
             Message.Error("Ошибка при формировании отчёта.", qi13.Error, "")
+            rpt.Dispose() : Exit Sub
         End If
 
         For Each subRpt In rpt.Subreports
