@@ -84,6 +84,7 @@ Partial Public Class FrmReportViewer
         Dim SecQr As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(SqlQ0)
         If SecQr.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", SecQr.Error)
+            rptDoc.Dispose() : Exit Sub
         End If
         ' The main report binds tables by name, so this name must stay equal to the table name the
         ' report expects.
@@ -101,6 +102,7 @@ Partial Public Class FrmReportViewer
         Dim SecQr_2 As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(SqlQ0)
         If SecQr_2.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", SecQr_2.Error)
+            rptDoc.Dispose() : Exit Sub
         End If
         SecQr_2.DT.TableName = "PS_MOD_SELECT_LAST"
         DT = SecQr_2.DT
@@ -115,6 +117,7 @@ Partial Public Class FrmReportViewer
         Dim SecQr_6_1 As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(SqlQ0)
         If SecQr_6_1.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", SecQr_6_1.Error)
+            rptDoc.Dispose() : Exit Sub
         End If
         SecQr_6_1.DT.TableName = "CRP_VBK_KR_TRANSH"
         DT = SecQr_6_1.DT
@@ -128,6 +131,7 @@ Partial Public Class FrmReportViewer
         Dim SecQr_30 As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(SqlQ0)
         If SecQr_30.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", SecQr_30.Error)
+            rptDoc.Dispose() : Exit Sub
         End If
         SecQr_30.DT.TableName = "IN_PART_SELECT_BY_PS"
         DT = SecQr_30.DT
@@ -146,6 +150,7 @@ Partial Public Class FrmReportViewer
         Dim RAZRESH As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(SqlQ0)
         If RAZRESH.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", RAZRESH.Error)
+            rptDoc.Dispose() : Exit Sub
         End If
 
         'Раздел 6.3.
@@ -156,6 +161,7 @@ Partial Public Class FrmReportViewer
         Dim GRAF_PLAT As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(SqlQ0)
         If GRAF_PLAT.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", GRAF_PLAT.Error)
+            rptDoc.Dispose() : Exit Sub
         End If
 
         'Раздел 6.4.
@@ -166,6 +172,7 @@ Partial Public Class FrmReportViewer
         Dim GRAF_VOZV As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(SqlQ0)
         If GRAF_VOZV.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", GRAF_VOZV.Error)
+            rptDoc.Dispose() : Exit Sub
         End If
 
         'Раздел 6.8.
@@ -176,6 +183,7 @@ Partial Public Class FrmReportViewer
         Dim ZAIM As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(SqlQ0)
         If ZAIM.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", ZAIM.Error)
+            rptDoc.Dispose() : Exit Sub
         End If
 
         ' Subreports are matched by their trimmed name. A subreport renamed in the report design
