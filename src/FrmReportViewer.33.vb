@@ -83,6 +83,7 @@ Partial Public Class FrmReportViewer
         dQ = Sql.ExecuteQuery(dCmd)
         If dQ.Status <> 0 Then
             Message.Error("Ошибка при формировании отчёта.", dQ.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         dQ.DT.TableName = "PS_SELECT_PRINT"
         ' A DataTable can belong to only one DataSet, so each result table is removed from the
@@ -100,6 +101,7 @@ Partial Public Class FrmReportViewer
         dQ = Sql.ExecuteQuery(dCmd)
         If dQ.Status <> 0 Then
             Message.Error("Ошибка при формировании отчёта.", dQ.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         dQ.DT.TableName = "PS_MOD_SELECT_LAST"
         DT = dQ.DT
@@ -114,6 +116,7 @@ Partial Public Class FrmReportViewer
         dQ = Sql.ExecuteQuery(dCmd)
         If dQ.Status <> 0 Then
             Message.Error("Ошибка при формировании отчёта.", dQ.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         dQ.DT.TableName = "RAZRESH_SELECT"
         DT = dQ.DT
@@ -128,6 +131,7 @@ Partial Public Class FrmReportViewer
         dQ = Sql.ExecuteQuery(dCmd)
         If dQ.Status <> 0 Then
             Message.Error("Ошибка при формировании отчёта.", dQ.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         dQ.DT.TableName = "IN_PART_SELECT_BY_PS"
         DT = dQ.DT
@@ -275,6 +279,7 @@ Partial Public Class FrmReportViewer
 
         If dq.Status <> 0 Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", dq.Error, "")
+            report.Dispose() : Exit Sub
         End If
         dq.DT.TableName = "SPR_CONFIRM_CHECK_SUMK_2"
         ' The table name matches the procedure name, which is the table the report binds to.
@@ -326,6 +331,7 @@ Partial Public Class FrmReportViewer
         dq = BCCAS.Security.Sql.ExecuteQuery(dcmd)
         If dq.Status <> 0 Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", dq.Error, "")
+            report.Dispose() : Exit Sub
         End If
 
         dq.DT.TableName = "PS_CHECK_F2_R62_G3_DATE"
@@ -359,6 +365,7 @@ Partial Public Class FrmReportViewer
         Dim dq As Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(dcmd)
         If dq.Status <> 0 Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", dq.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         dq.DT.TableName = "12_MR_RESIDENTS_OTCHET"
         Report.SetDataSource(dq.DT)
@@ -420,6 +427,7 @@ Partial Public Class FrmReportViewer
         Dim dq As Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(dcmd)
         If dq.Status <> 0 Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", dq.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         dq.DT.TableName = "12_MR_DT_OTCHET"
         Report.SetDataSource(dq.DT)
