@@ -216,6 +216,7 @@ Partial Public Class FrmReportViewer
         Dim info2 As Security.ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmd2)
         If info2.Status <> Security.ExecuteCommandStatus.Succeeded Then
             Message.Error("Ошибка при формировании отчёта.", info2.Error, "")
+            rep1.Dispose() : Exit Sub
         End If
 
         For Each rep2 As ReportDocument In rep1.Subreports
