@@ -39,7 +39,7 @@ Partial Public Class FrmReportViewer
         cmd1.Parameters.AddWithValue("@YEAR", sYear)
         cmd1.Parameters.AddWithValue("@MONTH", sMonth)
         Dim querry1 As ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmd1)
-        If querry1.Status Then Message.Error("Ошибка при формировании отчёта.", querry1.Error)
+        If querry1.Status Then Message.Error("Ошибка при формировании отчёта.", querry1.Error) : Report.Dispose() : Exit Sub
         querry1.DT.TableName = "F665_3_R1_PRINT_SELECT"
         Report.SetDataSource(querry1.DT)
 
@@ -52,7 +52,7 @@ Partial Public Class FrmReportViewer
         cmd1_1.Parameters.AddWithValue("@YEAR", sYear)
         cmd1_1.Parameters.AddWithValue("@MONTH", sMonth)
         Dim querry1_1 As ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmd1_1)
-        If querry1_1.Status Then Message.Error("Ошибка при формировании отчёта.", querry1_1.Error)
+        If querry1_1.Status Then Message.Error("Ошибка при формировании отчёта.", querry1_1.Error) : Report.Dispose() : Exit Sub
 
         Dim cmd2 As SqlCommand = Current.Sql.NewSqlCommand("dbo.F665_3_R2_PRINT_SELECT", CommandType.StoredProcedure)
         cmd2.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
@@ -60,7 +60,7 @@ Partial Public Class FrmReportViewer
         cmd2.Parameters.AddWithValue("@YEAR", sYear)
         cmd2.Parameters.AddWithValue("@MONTH", sMonth)
         Dim querry2 As ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmd2)
-        If querry2.Status Then Message.Error("Ошибка при формировании отчёта.", querry2.Error)
+        If querry2.Status Then Message.Error("Ошибка при формировании отчёта.", querry2.Error) : Report.Dispose() : Exit Sub
 
         Dim cmd2_1 As SqlCommand = Current.Sql.NewSqlCommand("dbo.F665_3_R2_PRINT_SELECT", CommandType.StoredProcedure)
         cmd2_1.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
@@ -68,7 +68,7 @@ Partial Public Class FrmReportViewer
         cmd2_1.Parameters.AddWithValue("@YEAR", sYear)
         cmd2_1.Parameters.AddWithValue("@MONTH", sMonth)
         Dim querry2_1 As ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmd2_1)
-        If querry2_1.Status Then Message.Error("Ошибка при формировании отчёта.", querry2_1.Error)
+        If querry2_1.Status Then Message.Error("Ошибка при формировании отчёта.", querry2_1.Error) : Report.Dispose() : Exit Sub
 
         'Подразделы
         Dim cmd3_1 As SqlCommand = Current.Sql.NewSqlCommand("dbo.F665_3_R3_1_PRINT_SELECT", CommandType.StoredProcedure)
@@ -77,7 +77,7 @@ Partial Public Class FrmReportViewer
         cmd3_1.Parameters.AddWithValue("@YEAR", sYear)
         cmd3_1.Parameters.AddWithValue("@MONTH", sMonth)
         Dim querry3_1 As ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmd3_1)
-        If querry3_1.Status Then Message.Error("Ошибка при формировании отчёта.", querry3_1.Error)
+        If querry3_1.Status Then Message.Error("Ошибка при формировании отчёта.", querry3_1.Error) : Report.Dispose() : Exit Sub
 
         Dim cmd3_2 As SqlCommand = Current.Sql.NewSqlCommand("dbo.F665_3_R3_2_PRINT_SELECT", CommandType.StoredProcedure)
         cmd3_2.Parameters.AddWithValue("@BANK_ID", MDI.CurrentID.BANK_ID)
@@ -85,7 +85,7 @@ Partial Public Class FrmReportViewer
         cmd3_2.Parameters.AddWithValue("@YEAR", sYear)
         cmd3_2.Parameters.AddWithValue("@MONTH", sMonth)
         Dim querry3_2 As ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmd3_2)
-        If querry3_2.Status Then Message.Error("Ошибка при формировании отчёта.", querry3_2.Error)
+        If querry3_2.Status Then Message.Error("Ошибка при формировании отчёта.", querry3_2.Error) : Report.Dispose() : Exit Sub
 
 
         ' Subreports are matched by their trimmed name in the template. If a subreport is
@@ -227,7 +227,7 @@ Partial Public Class FrmReportViewer
         ' This call never passes a contract id, so the procedure always gets NULL here.
         cmdMain.Parameters.AddWithValue("@DOG_ID", DBNull.Value)
         Dim querryMain As ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmdMain)
-        If querryMain.Status Then Message.Error("Ошибка при формировании отчёта.", querryMain.Error)
+        If querryMain.Status Then Message.Error("Ошибка при формировании отчёта.", querryMain.Error) : Report.Dispose() : Exit Sub
         querryMain.DT.TableName = "DOGOVOR_SELECT_TO_UK"
         Report.SetDataSource(querryMain.DT)
 
@@ -271,7 +271,7 @@ Partial Public Class FrmReportViewer
         cmdMain.Parameters.AddWithValue("@KODS", IIf(pKSTR.Trim.Length = 0, DBNull.Value, pKSTR))
         cmdMain.Parameters.AddWithValue("@TYPE", IIf(pTYPE.Trim.Length = 0, DBNull.Value, pTYPE))
         Dim querryMain As ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmdMain)
-        If querryMain.Status Then Message.Error("Ошибка при формировании отчёта.", querryMain.Error)
+        If querryMain.Status Then Message.Error("Ошибка при формировании отчёта.", querryMain.Error) : Report.Dispose() : Exit Sub
         querryMain.DT.TableName = "IN_PART_SELECT_ALL"
         Report.SetDataSource(querryMain.DT)
 
@@ -349,7 +349,7 @@ Partial Public Class FrmReportViewer
         cmdMain.Parameters.AddWithValue("@GD1_BEG", DBNull.Value)
         cmdMain.Parameters.AddWithValue("@GD1_END", DBNull.Value)
         Dim querryMain As ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmdMain)
-        If querryMain.Status Then Message.Error("Ошибка при формировании отчёта.", querryMain.Error)
+        If querryMain.Status Then Message.Error("Ошибка при формировании отчёта.", querryMain.Error) : Report.Dispose() : Exit Sub
         querryMain.DT.TableName = "GTD_SELECT"
         Report.SetDataSource(querryMain.DT)
 
@@ -382,7 +382,7 @@ Partial Public Class FrmReportViewer
         cmdMain.Parameters.AddWithValue("@NSET", Current.User.NSet)
 
         Dim querryMain As ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmdMain)
-        If querryMain.Status Then Message.Error("Ошибка при формировании отчёта.", querryMain.Error)
+        If querryMain.Status Then Message.Error("Ошибка при формировании отчёта.", querryMain.Error) : Report.Dispose() : Exit Sub
         querryMain.DT.TableName = "SPR_CONFIRM_SELECT_KOR_GTD"
         Report.SetDataSource(querryMain.DT)
 
@@ -412,7 +412,7 @@ Partial Public Class FrmReportViewer
         cmdMain.Parameters.AddWithValue("@PS_ID", IIf(pPS_ID = 0, DBNull.Value, pPS_ID))
         cmdMain.Parameters.AddWithValue("@NSET", Current.User.NSet)
         Dim querryMain As ExecuteQueryInfo = Security.Sql.ExecuteQuery(cmdMain)
-        If querryMain.Status Then Message.Error("Ошибка при формировании отчёта.", querryMain.Error)
+        If querryMain.Status Then Message.Error("Ошибка при формировании отчёта.", querryMain.Error) : Report.Dispose() : Exit Sub
         querryMain.DT.TableName = "SPR_CONFIRM_SELECT_KOR_STAT"
         Report.SetDataSource(querryMain.DT)
 
