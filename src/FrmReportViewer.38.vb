@@ -37,9 +37,9 @@ Partial Public Class FrmReportViewer
         End If
 
         Dim R_S4010 = BCCAS.Security.Sql.ExecuteQuery(CmdS4010)
-        ' On failure the error is shown, but the method does not stop here. The remaining queries
-        ' still run and the subreport is still bound below.
-        If R_S4010.Status <> BCCAS.Security.ExecuteCommandStatus.Executed Then BCCAS.Message.Error("Ошибка при формировании отчёта.", R_S4010.Error, "")
+        ' On failure the error is shown, and the report is then disposed and the method stops
+        ' before the remaining queries and the binding below.
+        If R_S4010.Status <> BCCAS.Security.ExecuteCommandStatus.Executed Then BCCAS.Message.Error("Ошибка при формировании отчёта.", R_S4010.Error, "") : Report.Dispose() : Exit Sub
 
         '4020
         Dim CmdS4020 As SqlClient.SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.F665_3_S4020_ALL", CommandType.StoredProcedure)
@@ -57,7 +57,7 @@ Partial Public Class FrmReportViewer
         End If
 
         Dim R_S4020 = BCCAS.Security.Sql.ExecuteQuery(CmdS4020)
-        If R_S4020.Status <> BCCAS.Security.ExecuteCommandStatus.Executed Then BCCAS.Message.Error("Ошибка при формировании отчёта.", R_S4020.Error, "")
+        If R_S4020.Status <> BCCAS.Security.ExecuteCommandStatus.Executed Then BCCAS.Message.Error("Ошибка при формировании отчёта.", R_S4020.Error, "") : Report.Dispose() : Exit Sub
 
         '4030
         Dim CmdS4030 As SqlClient.SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.F665_3_S4030_ALL", CommandType.StoredProcedure)
@@ -75,7 +75,7 @@ Partial Public Class FrmReportViewer
         End If
 
         Dim R_S4030 = BCCAS.Security.Sql.ExecuteQuery(CmdS4030)
-        If R_S4030.Status <> BCCAS.Security.ExecuteCommandStatus.Executed Then BCCAS.Message.Error("Ошибка при формировании отчёта.", R_S4030.Error, "")
+        If R_S4030.Status <> BCCAS.Security.ExecuteCommandStatus.Executed Then BCCAS.Message.Error("Ошибка при формировании отчёта.", R_S4030.Error, "") : Report.Dispose() : Exit Sub
 
         '4040
         Dim CmdS4040 As SqlClient.SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.F665_3_S4040_ALL", CommandType.StoredProcedure)
@@ -93,7 +93,7 @@ Partial Public Class FrmReportViewer
         End If
 
         Dim R_S4040 = BCCAS.Security.Sql.ExecuteQuery(CmdS4040)
-        If R_S4040.Status <> BCCAS.Security.ExecuteCommandStatus.Executed Then BCCAS.Message.Error("Ошибка при формировании отчёта.", R_S4040.Error, "")
+        If R_S4040.Status <> BCCAS.Security.ExecuteCommandStatus.Executed Then BCCAS.Message.Error("Ошибка при формировании отчёта.", R_S4040.Error, "") : Report.Dispose() : Exit Sub
 
         '4050
         Dim CmdS4050 As SqlClient.SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.F665_3_S4050_ALL", CommandType.StoredProcedure)
@@ -111,7 +111,7 @@ Partial Public Class FrmReportViewer
         End If
 
         Dim R_S4050 = BCCAS.Security.Sql.ExecuteQuery(CmdS4050)
-        If R_S4050.Status <> BCCAS.Security.ExecuteCommandStatus.Executed Then BCCAS.Message.Error("Ошибка при формировании отчёта.", R_S4050.Error, "")
+        If R_S4050.Status <> BCCAS.Security.ExecuteCommandStatus.Executed Then BCCAS.Message.Error("Ошибка при формировании отчёта.", R_S4050.Error, "") : Report.Dispose() : Exit Sub
 
         '4060
         Dim CmdS4060 As SqlClient.SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.F665_3_S4060_ALL", CommandType.StoredProcedure)
@@ -129,7 +129,7 @@ Partial Public Class FrmReportViewer
         End If
 
         Dim R_S4060 = BCCAS.Security.Sql.ExecuteQuery(CmdS4060)
-        If R_S4060.Status <> BCCAS.Security.ExecuteCommandStatus.Executed Then BCCAS.Message.Error("Ошибка при формировании отчёта.", R_S4060.Error, "")
+        If R_S4060.Status <> BCCAS.Security.ExecuteCommandStatus.Executed Then BCCAS.Message.Error("Ошибка при формировании отчёта.", R_S4060.Error, "") : Report.Dispose() : Exit Sub
 
         '4061
         Dim CmdS4061 As SqlClient.SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.F665_3_S4061_ALL", CommandType.StoredProcedure)
@@ -147,7 +147,7 @@ Partial Public Class FrmReportViewer
         End If
 
         Dim R_S4061 = BCCAS.Security.Sql.ExecuteQuery(CmdS4061)
-        If R_S4061.Status <> BCCAS.Security.ExecuteCommandStatus.Executed Then BCCAS.Message.Error("Ошибка при формировании отчёта.", R_S4061.Error, "")
+        If R_S4061.Status <> BCCAS.Security.ExecuteCommandStatus.Executed Then BCCAS.Message.Error("Ошибка при формировании отчёта.", R_S4061.Error, "") : Report.Dispose() : Exit Sub
 
         '4070
         Dim CmdS4070 As SqlClient.SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.F665_3_S4070_ALL", CommandType.StoredProcedure)
@@ -165,7 +165,7 @@ Partial Public Class FrmReportViewer
         End If
 
         Dim R_S4070 = BCCAS.Security.Sql.ExecuteQuery(CmdS4070)
-        If R_S4070.Status <> BCCAS.Security.ExecuteCommandStatus.Executed Then BCCAS.Message.Error("Ошибка при формировании отчёта.", R_S4070.Error, "")
+        If R_S4070.Status <> BCCAS.Security.ExecuteCommandStatus.Executed Then BCCAS.Message.Error("Ошибка при формировании отчёта.", R_S4070.Error, "") : Report.Dispose() : Exit Sub
 
         'set subreport sources
         For Each SbRp As ReportDocument In Report.Subreports
@@ -278,7 +278,7 @@ Partial Public Class FrmReportViewer
         CmdS3100.Parameters.AddWithValue("@DIRECTION", DBNull.Value)
         CmdS3100.Parameters.AddWithValue("@TYPE_PS", DBNull.Value)
         Dim R_S3100 = BCCAS.Security.Sql.ExecuteQuery(CmdS3100)
-        If R_S3100.Status <> BCCAS.Security.ExecuteCommandStatus.Executed Then BCCAS.Message.Error("Ошибка при формировании отчёта.", R_S3100.Error, "")
+        If R_S3100.Status <> BCCAS.Security.ExecuteCommandStatus.Executed Then BCCAS.Message.Error("Ошибка при формировании отчёта.", R_S3100.Error, "") : Report.Dispose() : Exit Sub
 
         '3200
         Dim CmdS3200 As SqlClient.SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.F665_3_S3200_ALL", CommandType.StoredProcedure)
@@ -299,7 +299,7 @@ Partial Public Class FrmReportViewer
         CmdS3200.Parameters.AddWithValue("@VAL", IIf(VAL.Trim.Length = 0, DBNull.Value, VAL.Trim))
         CmdS3200.Parameters.AddWithValue("@TYPE_PS", DBNull.Value)
         Dim R_S3200 = BCCAS.Security.Sql.ExecuteQuery(CmdS3200)
-        If R_S3200.Status <> BCCAS.Security.ExecuteCommandStatus.Executed Then BCCAS.Message.Error("Ошибка при формировании отчёта.", R_S3200.Error, "")
+        If R_S3200.Status <> BCCAS.Security.ExecuteCommandStatus.Executed Then BCCAS.Message.Error("Ошибка при формировании отчёта.", R_S3200.Error, "") : Report.Dispose() : Exit Sub
 
         'set subreport sources
         For Each SbRp As ReportDocument In Report.Subreports
