@@ -69,10 +69,11 @@ Partial Public Class FrmReportViewer
         cmd.Parameters.AddWithValue("@VAL", (IIf(VAL.Trim.Length = 0, DBNull.Value, VAL.Trim)))
 
         ExecInfo2010 = BCCAS.Security.Sql.ExecuteQuery(cmd)
-        ' A nonzero Status only shows the message. The method does not stop: this table is still
-        ' named below and later bound to its subreport.
+        ' A nonzero Status shows the message, and the report is then disposed and the method
+        ' stops before this table is named and bound to its subreport.
         If ExecInfo2010.Status <> 0 Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", ExecInfo2010.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         ' Set before binding, so each subreport receives a table named after its own procedure.
         ExecInfo2010.DT.TableName = "F665_3_S2010_ALL"
@@ -100,6 +101,7 @@ Partial Public Class FrmReportViewer
         ExecInfo2020 = BCCAS.Security.Sql.ExecuteQuery(cmd)
         If ExecInfo2020.Status <> 0 Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", ExecInfo2020.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         ExecInfo2020.DT.TableName = "F665_3_S2020_ALL"
 
@@ -126,6 +128,7 @@ Partial Public Class FrmReportViewer
         ExecInfo2021 = BCCAS.Security.Sql.ExecuteQuery(cmd)
         If ExecInfo2021.Status <> 0 Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", ExecInfo2021.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         ExecInfo2021.DT.TableName = "F665_3_S2021_ALL"
 
@@ -152,6 +155,7 @@ Partial Public Class FrmReportViewer
         ExecInfo2030 = BCCAS.Security.Sql.ExecuteQuery(cmd)
         If ExecInfo2030.Status <> 0 Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", ExecInfo2030.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         ExecInfo2030.DT.TableName = "F665_3_S2030_ALL"
 
@@ -178,6 +182,7 @@ Partial Public Class FrmReportViewer
         ExecInfo2040 = BCCAS.Security.Sql.ExecuteQuery(cmd)
         If ExecInfo2040.Status <> 0 Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", ExecInfo2040.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         ExecInfo2040.DT.TableName = "F665_3_S2040_ALL"
 
@@ -204,6 +209,7 @@ Partial Public Class FrmReportViewer
         ExecInfo2050 = BCCAS.Security.Sql.ExecuteQuery(cmd)
         If ExecInfo2050.Status <> 0 Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", ExecInfo2050.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         ExecInfo2050.DT.TableName = "F665_3_S2050_ALL"
 
@@ -230,6 +236,7 @@ Partial Public Class FrmReportViewer
         ExecInfo2060 = BCCAS.Security.Sql.ExecuteQuery(cmd)
         If ExecInfo2060.Status <> 0 Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", ExecInfo2060.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         ExecInfo2060.DT.TableName = "F665_3_S2060_ALL"
 
@@ -256,6 +263,7 @@ Partial Public Class FrmReportViewer
         ExecInfo2071 = BCCAS.Security.Sql.ExecuteQuery(cmd)
         If ExecInfo2071.Status <> 0 Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", ExecInfo2071.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         ExecInfo2071.DT.TableName = "F665_3_S2071_ALL"
 
@@ -282,6 +290,7 @@ Partial Public Class FrmReportViewer
         ExecInfo2072 = BCCAS.Security.Sql.ExecuteQuery(cmd)
         If ExecInfo2072.Status <> 0 Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", ExecInfo2072.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         ExecInfo2072.DT.TableName = "F665_3_S2072_ALL"
 
@@ -308,6 +317,7 @@ Partial Public Class FrmReportViewer
         ExecInfo2073 = BCCAS.Security.Sql.ExecuteQuery(cmd)
         If ExecInfo2073.Status <> 0 Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", ExecInfo2073.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         ExecInfo2073.DT.TableName = "F665_3_S2073_ALL"
 
@@ -334,6 +344,7 @@ Partial Public Class FrmReportViewer
         ExecInfo2080 = BCCAS.Security.Sql.ExecuteQuery(cmd)
         If ExecInfo2080.Status <> 0 Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", ExecInfo2080.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         ExecInfo2080.DT.TableName = "F665_3_S2080_ALL"
 
@@ -360,6 +371,7 @@ Partial Public Class FrmReportViewer
         ExecInfo2090 = BCCAS.Security.Sql.ExecuteQuery(cmd)
         If ExecInfo2090.Status <> 0 Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", ExecInfo2090.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         ExecInfo2090.DT.TableName = "F665_3_S2090_ALL"
 
@@ -386,6 +398,7 @@ Partial Public Class FrmReportViewer
         ExecInfo2100 = BCCAS.Security.Sql.ExecuteQuery(cmd)
         If ExecInfo2100.Status <> 0 Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", ExecInfo2100.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         ExecInfo2100.DT.TableName = "F665_3_S2100_ALL"
 
@@ -412,6 +425,7 @@ Partial Public Class FrmReportViewer
         ExecInfo2110 = BCCAS.Security.Sql.ExecuteQuery(cmd)
         If ExecInfo2110.Status <> 0 Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", ExecInfo2110.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         ExecInfo2110.DT.TableName = "F665_3_S2110_ALL"
 
@@ -438,6 +452,7 @@ Partial Public Class FrmReportViewer
         ExecInfo2111 = BCCAS.Security.Sql.ExecuteQuery(cmd)
         If ExecInfo2111.Status <> 0 Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", ExecInfo2111.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         ExecInfo2111.DT.TableName = "F665_3_S2111_ALL"
 
@@ -464,6 +479,7 @@ Partial Public Class FrmReportViewer
         ExecInfo2112 = BCCAS.Security.Sql.ExecuteQuery(cmd)
         If ExecInfo2112.Status <> 0 Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", ExecInfo2112.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         ExecInfo2112.DT.TableName = "F665_3_S2112_ALL"
 
