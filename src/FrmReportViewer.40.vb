@@ -89,6 +89,7 @@ Partial Public Class FrmReportViewer
         ' is renamed and bound.
         If C1010_ALL.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", C1010_ALL.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         ' Crystal Reports matches an ADO.NET table to a report table by name, so this name must
         ' agree with the table the sub-report was designed against. It is the procedure name
@@ -117,6 +118,7 @@ Partial Public Class FrmReportViewer
         C1020_ALL = BCCAS.Security.Sql.ExecuteQuery(SqlPrepare_1020_ALL)
         If C1020_ALL.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", C1020_ALL.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         Dim S1020_ALL_RENAME As String = "F665_3_S1020_ALL"
         C1020_ALL.DT.TableName = S1020_ALL_RENAME
@@ -140,6 +142,7 @@ Partial Public Class FrmReportViewer
         C1021_ALL = BCCAS.Security.Sql.ExecuteQuery(SqlPrepare_1021_ALL)
         If C1021_ALL.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", C1021_ALL.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         Dim S1021_ALL_RENAME As String = "F665_3_S1021_ALL"
         C1021_ALL.DT.TableName = S1021_ALL_RENAME
@@ -163,6 +166,7 @@ Partial Public Class FrmReportViewer
         C1030_ALL = BCCAS.Security.Sql.ExecuteQuery(SqlPrepare_1030_ALL)
         If C1030_ALL.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", C1030_ALL.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         Dim S1030_ALL_RENAME As String = "F665_3_S1030_ALL"
         C1030_ALL.DT.TableName = S1030_ALL_RENAME
@@ -186,6 +190,7 @@ Partial Public Class FrmReportViewer
         C1040_ALL = BCCAS.Security.Sql.ExecuteQuery(SqlPrepare_1040_ALL)
         If C1040_ALL.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", C1040_ALL.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         Dim S1040_ALL_RENAME As String = "F665_3_S1040_ALL"
         C1040_ALL.DT.TableName = S1040_ALL_RENAME
@@ -209,6 +214,7 @@ Partial Public Class FrmReportViewer
         C1050_ALL = BCCAS.Security.Sql.ExecuteQuery(SqlPrepare_1050_ALL)
         If C1050_ALL.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", C1050_ALL.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         Dim S1050_ALL_RENAME As String = "F665_3_S1050_ALL"
         C1050_ALL.DT.TableName = S1050_ALL_RENAME
@@ -232,6 +238,7 @@ Partial Public Class FrmReportViewer
         C1060_ALL = BCCAS.Security.Sql.ExecuteQuery(SqlPrepare_1060_ALL)
         If C1060_ALL.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", C1060_ALL.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         Dim S1060_ALL_RENAME As String = "F665_3_S1060_ALL"
         C1060_ALL.DT.TableName = S1060_ALL_RENAME
@@ -255,6 +262,7 @@ Partial Public Class FrmReportViewer
         C1071_ALL = BCCAS.Security.Sql.ExecuteQuery(SqlPrepare_1071_ALL)
         If C1071_ALL.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", C1071_ALL.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         Dim S1071_ALL_RENAME As String = "F665_3_S1071_ALL"
         C1071_ALL.DT.TableName = S1071_ALL_RENAME
@@ -278,6 +286,7 @@ Partial Public Class FrmReportViewer
         C1072_ALL = BCCAS.Security.Sql.ExecuteQuery(SqlPrepare_1072_ALL)
         If C1072_ALL.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", C1072_ALL.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         Dim S1072_ALL_RENAME As String = "F665_3_S1072_ALL"
         C1072_ALL.DT.TableName = S1072_ALL_RENAME
@@ -301,6 +310,7 @@ Partial Public Class FrmReportViewer
         C1073_ALL = BCCAS.Security.Sql.ExecuteQuery(SqlPrepare_1073_ALL)
         If C1073_ALL.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", C1073_ALL.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         Dim S1073_ALL_RENAME As String = "F665_3_S1073_ALL"
         C1073_ALL.DT.TableName = S1073_ALL_RENAME
@@ -324,6 +334,7 @@ Partial Public Class FrmReportViewer
         C1081_ALL = BCCAS.Security.Sql.ExecuteQuery(SqlPrepare_1081_ALL)
         If C1081_ALL.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", C1081_ALL.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         Dim S1081_ALL_RENAME As String = "F665_3_S1081_ALL"
         C1081_ALL.DT.TableName = S1081_ALL_RENAME
@@ -347,6 +358,7 @@ Partial Public Class FrmReportViewer
         C1082_ALL = BCCAS.Security.Sql.ExecuteQuery(SqlPrepare_1082_ALL)
         If C1082_ALL.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", C1082_ALL.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         Dim S1082_ALL_RENAME As String = "F665_3_S1082_ALL"
         C1082_ALL.DT.TableName = S1082_ALL_RENAME
@@ -370,6 +382,7 @@ Partial Public Class FrmReportViewer
         C1083_ALL = BCCAS.Security.Sql.ExecuteQuery(SqlPrepare_1083_ALL)
         If C1083_ALL.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", C1083_ALL.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         Dim S1083_ALL_RENAME As String = "F665_3_S1083_ALL"
         C1083_ALL.DT.TableName = S1083_ALL_RENAME
@@ -393,6 +406,7 @@ Partial Public Class FrmReportViewer
         C1090_ALL = BCCAS.Security.Sql.ExecuteQuery(SqlPrepare_1090_ALL)
         If C1090_ALL.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", C1090_ALL.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         Dim S1090_ALL_RENAME As String = "F665_3_S1090_ALL"
         C1090_ALL.DT.TableName = S1090_ALL_RENAME
@@ -416,6 +430,7 @@ Partial Public Class FrmReportViewer
         C1100_ALL = BCCAS.Security.Sql.ExecuteQuery(SqlPrepare_1100_ALL)
         If C1100_ALL.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", C1100_ALL.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         Dim S1100_ALL_RENAME As String = "F665_3_S1100_ALL"
         C1100_ALL.DT.TableName = S1100_ALL_RENAME
@@ -439,6 +454,7 @@ Partial Public Class FrmReportViewer
         C1110_ALL = BCCAS.Security.Sql.ExecuteQuery(SqlPrepare_1110_ALL)
         If C1110_ALL.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", C1110_ALL.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         Dim S1110_ALL_RENAME As String = "F665_3_S1110_ALL"
         C1110_ALL.DT.TableName = S1110_ALL_RENAME
@@ -462,6 +478,7 @@ Partial Public Class FrmReportViewer
         C1120_ALL = BCCAS.Security.Sql.ExecuteQuery(SqlPrepare_1120_ALL)
         If C1120_ALL.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", C1120_ALL.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         Dim S1120_ALL_RENAME As String = "F665_3_S1120_ALL"
         C1120_ALL.DT.TableName = S1120_ALL_RENAME
@@ -485,6 +502,7 @@ Partial Public Class FrmReportViewer
         C1130_ALL = BCCAS.Security.Sql.ExecuteQuery(SqlPrepare_1130_ALL)
         If C1130_ALL.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", C1130_ALL.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         Dim S1130_ALL_RENAME As String = "F665_3_S1130_ALL"
         C1130_ALL.DT.TableName = S1130_ALL_RENAME
@@ -508,6 +526,7 @@ Partial Public Class FrmReportViewer
         C1131_ALL = BCCAS.Security.Sql.ExecuteQuery(SqlPrepare_1131_ALL)
         If C1131_ALL.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", C1131_ALL.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         Dim S1131_ALL_RENAME As String = "F665_3_S1131_ALL"
         C1131_ALL.DT.TableName = S1131_ALL_RENAME
@@ -531,6 +550,7 @@ Partial Public Class FrmReportViewer
         C1132_ALL = BCCAS.Security.Sql.ExecuteQuery(SqlPrepare_1132_ALL)
         If C1132_ALL.Status <> BCCAS.Security.ExecuteCommandStatus.OK Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", C1132_ALL.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         Dim S1132_ALL_RENAME As String = "F665_3_S1132_ALL"
         C1132_ALL.DT.TableName = S1132_ALL_RENAME
