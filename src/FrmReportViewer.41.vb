@@ -19,6 +19,7 @@ Partial Public Class FrmReportViewer
 
         If m_info.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", m_info.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         ' The table is named after the procedure without its schema, like the other reports here.
         m_info.DT.TableName = "F664_4_COMPARE_RESULTS_SELECT"
@@ -78,6 +79,7 @@ Partial Public Class FrmReportViewer
         Dim m_info = BCCAS.Security.Sql.ExecuteQuery(cmd)
         If m_info.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", m_info.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         ' Every procedure name chosen above starts with "dbo.", so dropping the first four
         ' characters leaves the bare name, e.g. "dbo.F664_2_DETAILS_CALC_III_BN" becomes
@@ -142,6 +144,7 @@ Partial Public Class FrmReportViewer
         Dim m_info = BCCAS.Security.Sql.ExecuteQuery(cmd)
         If m_info.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", m_info.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         m_info.DT.TableName = pSql.Substring(4, pSql.Length - 4)
         Report.SetDataSource(m_info.DT)
@@ -196,6 +199,7 @@ Partial Public Class FrmReportViewer
         Dim m_info = BCCAS.Security.Sql.ExecuteQuery(cmd)
         If m_info.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", m_info.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         m_info.DT.TableName = "F402_DETAILS_CALC"
         Report.SetDataSource(m_info.DT)
@@ -224,6 +228,7 @@ Partial Public Class FrmReportViewer
         Dim mr2_info = BCCAS.Security.Sql.ExecuteQuery(cmdR2)
         If mr2_info.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", mr2_info.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         mr2_info.DT.TableName = "F402_DETAILS_CALC_R2"
 
@@ -262,6 +267,7 @@ Partial Public Class FrmReportViewer
 
         If m_info.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", m_info.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         m_info.DT.TableName = "F402_CHECK_FILL_NOT_NULL_FIELDS"
         Report.SetDataSource(m_info.DT)
@@ -331,6 +337,7 @@ Partial Public Class FrmReportViewer
         Dim m_info = BCCAS.Security.Sql.ExecuteQuery(cmd)
         If m_info.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", m_info.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         m_info.DT.TableName = "DOGOVOR_LIST_ZADOL"
 
@@ -430,6 +437,7 @@ Partial Public Class FrmReportViewer
         Dim m_info = BCCAS.Security.Sql.ExecuteQuery(cmd)
         If m_info.Status <> BCCAS.Security.ExecuteCommandStatus.Success Then
             BCCAS.Message.Error("Ошибка при формировании отчёта.", m_info.Error, "")
+            Report.Dispose() : Exit Sub
         End If
         m_info.DT.TableName = "DOGOVOR_LIST_SALDO"
 
