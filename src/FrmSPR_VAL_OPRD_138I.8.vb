@@ -422,8 +422,8 @@ Partial Public Class FrmSPR_VAL_OPRD_138I
     Private Sub tbSUMK_LostFocus(sender As Object, e As EventArgs) Handles tbSUMK.LostFocus
         Common.FormatInputSum(Me.tbSUMK, 16)
         ' When the payment and contract currencies match, the contract sum is overwritten with the
-        ' payment sum. This happens even when both codes are empty.
-        If Trim(Me.cmbVALP.Text) = Trim(Me.cmbVALK.Text) Then Me.tbSUMK.Text = Me.tbSUMP.Text
+        ' payment sum. Two empty codes do not count as a match.
+        If Len(Trim(Me.cmbVALP.Text)) > 0 And Trim(Me.cmbVALP.Text) = Trim(Me.cmbVALK.Text) Then Me.tbSUMK.Text = Me.tbSUMP.Text
     End Sub
 
     Private Sub tbNumberSpravki_TextChanged(sender As Object, e As EventArgs) Handles tbNumberSpravki.TextChanged
