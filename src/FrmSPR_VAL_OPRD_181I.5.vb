@@ -446,9 +446,9 @@ Partial Public Class FrmSPR_VAL_OPRD_181I
 
         FormatInputSum(tbSUMK, 16)
         '04.11.2010 Копирование сумы в платежном документе в сумму в справке.
-        If Trim(cmbVALP.Text) = Trim(cmbVALK.Text) Then
+        If Len(Trim(cmbVALP.Text)) > 0 And Trim(cmbVALP.Text) = Trim(cmbVALK.Text) Then
             ' When both currency codes match, the payment sum replaces whatever was typed into the
-            ' certificate sum, after formatting. Two empty codes also count as a match here.
+            ' certificate sum, after formatting. Two empty codes do not count as a match.
             tbSUMK.Text = tbSUMP.Text
         End If
 
