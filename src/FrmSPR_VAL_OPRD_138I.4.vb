@@ -432,6 +432,7 @@ Partial Public Class FrmSPR_VAL_OPRD_138I
                 ' For example, OK gives 1 and Cancel gives 2. The caller gets 0 only when no flag
                 ' was set or the check failed.
                 CheckSPR_VAL_OPRViolations = frmLst.ShowDialog()
+                frmLst.Dispose()
             End If
             '----------------------------------------------------------------------------------------------
 
