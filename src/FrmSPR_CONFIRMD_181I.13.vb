@@ -165,6 +165,7 @@ Partial Public Class FrmSPR_CONFIRMD_181I
         Dim info = BCCAS.Security.Sql.ExecuteQuery(com)
         If info.Status <> 0 Then
             BCCAS.Message.Error("Ошибка чтения информации Третьих лиц.", info.Error, "Третьи лица")
+            Exit Sub
         End If
 
         ' The blank row with ID -1 goes first so that "no third party" can be chosen. The change
