@@ -295,7 +295,7 @@ Partial Public Class FrmUVED_ALL_DT
     ''' </summary>
     Private Sub TunerTemplate()
         Dim strFileTemplate As String = ""
-        Common.gPathTemplate = TxtTemplatePath.Text
+        Common.gPathTemplate = TxtTemplatePath.Text.Trim
         ' One trailing backslash is dropped so the file name below is joined with exactly one
         ' separator.
         If Common.gPathTemplate.Substring(Common.gPathTemplate.Length - 1, 1) = "\" Then
