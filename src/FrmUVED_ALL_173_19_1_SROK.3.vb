@@ -447,9 +447,12 @@ Partial Public Class FrmUVED_ALL_173_19_1_SROK
             Exit Function
         End If
 
-        ' Reached only on success. Every failure path above leaves the temp file in place.
+        ' Reached only on success. Every failure path above leaves the temp file in place. A DOC
+        ' saved into the temp folder itself is the notice, so it stays.
         Try
-            Kill(strTempFile)
+            If Not (chkboxToFile.Checked AndAlso rbtnDOC.Checked AndAlso strTempFile.Trim = strLetterFile.Trim) Then
+                Kill(strTempFile)
+            End If
         Catch ex As Exception
         End Try
         MakeUVED_SELECTED = True
