@@ -411,10 +411,12 @@ Partial Public Class FrmUVED_ALL_173_19_1_SROK
                     ' ".PDF", and every occurrence in the path is replaced.
                     strTab = strTab.Replace(".DOC", ".PDF")
 
-                    ' A failed PDF export only shows a warning. The row still goes on to logging
-                    ' and extra files, and it can be counted as a success.
+                    ' A failed PDF export shows a warning and fails the row before logging and extra
+                    ' files.
                     If ExportWordDocToPDF(strTempFile, True, strTab) <> 0 Then                                 ' Провести экспорт в PDF
                         MsgBox("Ошибка при копировании из каталога временных файлов файла " & vbCrLf & strTempFile & vbCrLf & "в каталог для писем и уведомлений в файл " & vbCrLf & strTab, MsgBoxStyle.Exclamation, "Сообщение об ошибке")
+                        MakeUVED_SELECTED = False
+                        Exit Function
                     End If
                 End If
             End If
