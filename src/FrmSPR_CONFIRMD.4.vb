@@ -246,6 +246,9 @@ Partial Public Class FrmSPR_CONFIRMD
                         Exit Function
                     End If
                 Catch ex As Exception
+                    Beep()
+                    MsgBox("Некорректное значение кросскурса.", MsgBoxStyle.Exclamation, Text)
+                    tbKKURS.Focus()
                     Exit Function
                 End Try
                 ' Compared only after the cross rate has parsed as positive, so CDbl cannot throw
