@@ -763,13 +763,13 @@ Partial Public Class FrmPDD
 
         ' Partial amounts may not exceed their totals. The contract-currency pair is checked
         ' first, and only one failure is reported.
-        If tbSUMK_OZHID.Text.Length > 0 AndAlso CDbl(tbSUMK_OZHID.Text.Trim) > CDbl(tbSUMK.Text.Trim) Then
+        If tbSUMK_OZHID.Text.Trim.Length > 0 AndAlso CDbl(tbSUMK_OZHID.Text.Trim) > CDbl(tbSUMK.Text.Trim) Then
             Beep()
             MsgBox("Сумма в валюте цены контракта по признаку поставки 2 или 3 превышает общую сумму в валюте цены контракта.", MsgBoxStyle.Exclamation, Me.Text)
             TabSPR_CONFIRM.SelectedTab = TabOSNOV
             tbSUMK_OZHID.Focus()
             Exit Function
-        ElseIf tbSUMP_OZHID.Text.Length > 0 AndAlso CDbl(tbSUMP_OZHID.Text.Trim) > CDbl(tbSUMP.Text.Trim) Then
+        ElseIf tbSUMP_OZHID.Text.Trim.Length > 0 AndAlso CDbl(tbSUMP_OZHID.Text.Trim) > CDbl(tbSUMP.Text.Trim) Then
             Beep()
             MsgBox("Сумма в валюте документа по признаку поставки 2 или 3 превышает общую сумму в валюте документа.", MsgBoxStyle.Exclamation, Me.Text)
             TabSPR_CONFIRM.SelectedTab = TabOSNOV
