@@ -29,6 +29,7 @@ Partial Public Class FrmSPR_CONFIRMD_181I
         If Me.PD_ID_GTD_ID > 0 And sFrom = "SPR_CONFIRM" Then
             _pd_id = PD_ID_GTD_ID
             _userOperation = Action.Edit
+            sRES_Checked = False
         Else
 
             If cmbKODD.Text.Trim = "01_3" Or cmbKODD.Text.Trim = "01_4" Then
