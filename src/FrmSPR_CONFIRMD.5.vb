@@ -439,7 +439,7 @@ Partial Public Class FrmSPR_CONFIRMD
                 ' calculation.
                 If (Me.LN_PS.Text.Trim.Length > 0 And Me.chkPR_NOT_CALC.Checked = False) Then
                     REC = Me.CHECK_SUMK_PS(Mode, sError2_str, sError3_str, sError4_str)
-                    If REC = False Then
+                    If REC = False And sError2_str.Trim.Length > 0 Then
                         ResultValue = MsgBox("Общая сумма подтверждающих документов, " & Chr(13) & Chr(10) & "с учетом данного подтверждающего документа, " & Chr(13) & Chr(10) & "превышает сумму контракта по паспорту сделки." & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "Cумма контракта по Паспорту сделки: " & sError2_str & Chr(13) & Chr(10) & "Общая сумма предыдущих подтверждающиих документов, " & Chr(13) & Chr(10) & "с учетом детализации со знаком плюс : " & sError3_str & Chr(13) & Chr(10) & "Общая сумма предыдущих подтверждающиих документов, " & Chr(13) & Chr(10) & "с учетом детализации со знаком минус: " & sError4_str & Chr(13) & Chr(10) & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "Продолжить выполнение операции?" & Chr(13) & Chr(10), MsgBoxStyle.OkCancel + MsgBoxStyle.Information, "Предупреждающее сообщение")
                         If ResultValue = MsgBoxResult.Ok Then
                             REC = True

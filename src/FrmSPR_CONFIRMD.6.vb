@@ -84,6 +84,7 @@ Partial Public Class FrmSPR_CONFIRMD
             ElseIf RC = 10 Then
 
                 CHECK_SUMK_PS = False
+                SUMK_PS = ""
                 MsgError("Паспорт сделки или предыдущее условие контракта" & ControlChars.NewLine & _
                          "c указанным кодом валюты не найдены в базе данных.", Me.Text)
 
