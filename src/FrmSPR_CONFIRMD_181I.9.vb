@@ -70,7 +70,7 @@ Partial Public Class FrmSPR_CONFIRMD_181I
                     ' the minus total as text, not dates. An empty string means the procedure
                     ' returned NULL.
                     REC = CHECK_SUMK_PS(Mode, SrokZavIspUSLOBY, DatePS, DatePDPred)
-                    If REC = False Then
+                    If REC = False And SrokZavIspUSLOBY.Trim.Length > 0 Then
                         If MsgBox("Общая сумма подтверждающих документов, " & vbCrLf & _
                                     "с учетом данного подтверждающего документа, " & vbCrLf & _
                                     "превышает сумму контракта по УК." & vbCrLf & vbCrLf & _
@@ -179,6 +179,7 @@ Partial Public Class FrmSPR_CONFIRMD_181I
                     CHECK_SUMK_PS = True
                 Case 10
                     CHECK_SUMK_PS = False
+                    SUMK_PS = ""
                     MsgError("УК или предыдущее условие контракта" & vbCrLf & "c указанным кодом валюты не найдены в базе данных.", Me.Text)
                 Case 100   ' - не был задан параметр @BANK_ID или @RESIDENT_ID
                     CHECK_SUMK_PS = False
