@@ -549,6 +549,7 @@ Partial Public Class FrmSPR_CONFIRMD_181I
                 End If
             End If
         End If
+        F.Dispose()
         ' Runs even when nothing was chosen in the dialog.
         Call MakePrimVBK()
     End Sub
@@ -583,6 +584,7 @@ Partial Public Class FrmSPR_CONFIRMD_181I
                 End If
             End If
         End If
+        F.Dispose()
         Call MakePrimVBK()
     End Sub
 
