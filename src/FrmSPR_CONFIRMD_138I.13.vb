@@ -23,6 +23,7 @@ Partial Public Class FrmSPR_CONFIRMD_138I
         Dim frmShowForm As New FrmShow(tbPRIM_VBK_GR12.Text, Me.Name, "")
         s = tbPRIM_VBK_GR12.Text
         frmShowForm.ShowDialog()
+        frmShowForm.Dispose()
         tbPRIM_VBK_GR12.Text = s
     End Sub
     ''' <summary>
@@ -159,6 +160,7 @@ Partial Public Class FrmSPR_CONFIRMD_138I
         If SPR_CONFIRM_GTD_ID.Length > 0 Then
             Dim frmShowAD As New FrmGTD_Info(SPR_CONFIRM_GTD_ID)
             frmShowAD.ShowDialog()
+            frmShowAD.Dispose()
         End If
     End Sub
     Private Sub tbD_VVOZ_TOV_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tbD_VVOZ_TOV.KeyDown
@@ -301,6 +303,7 @@ Partial Public Class FrmSPR_CONFIRMD_138I
         Dim frmPrimVBK As New FrmSPR_CONFIRM_PRIM_VBK_VEKS(Me.tbVEKSEL.Text.Trim, IsPSOpen)
         frmPrimVBK.ShowDialog()
         Me.tbVEKSEL.Text = frmPrimVBK.VEKSЕL.Trim
+        frmPrimVBK.Dispose()
         MakePrimVBK()
     End Sub
     Private Sub chkPR_PDT_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles chkPR_PDT.KeyDown
