@@ -582,6 +582,7 @@ Partial Public Class FrmSPR_CONFIRMD_138I
     Private Sub btnTuner_Click(sender As Object, e As EventArgs) Handles btnTuner.Click
         Dim frm As New FrmTunerSPR_CONFIRMD("")
         frm.ShowDialog() 'здесь не требуется проверка на true так как форма модальная и мы работаем с ТЭГом
+        frm.Dispose()
     End Sub
 
     Private Function CheckControlMsg(ByVal Mode As String) As Boolean
