@@ -397,10 +397,10 @@ Partial Public Class FrmUVED_SALDO
         ' them off.
         gPathTemplate = ""
 
-        ' While the user is typing in the box, nothing more is done until the box is left.
+        ' While the box has focus the text may be a partial path, so the check waits for Validated.
         ' Otherwise, when the text names an existing folder, that path is saved to settings and
         ' seeded with the template.
-        If sender Is TxtTemplatePath AndAlso TxtTemplatePath.Focused Then Exit Sub
+        If sender IsNot Nothing AndAlso TxtTemplatePath.Focused Then Exit Sub
         If TxtTemplatePath.Text.Trim.Length > 0 AndAlso Directory.Exists(TxtTemplatePath.Text.Trim) Then
 
             strErr = "Ошибка записи информации в файл " & vbNewLine & gBCCASSETFileName
@@ -436,9 +436,9 @@ Partial Public Class FrmUVED_SALDO
         End If
     End Sub
 
-    Private Sub TxtTemplatePath_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) _
-            Handles TxtTemplatePath.Leave
-        TxtTemplatePath_TextChanged(Me, EventArgs.Empty)
+    Private Sub TxtTemplatePath_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) _
+            Handles TxtTemplatePath.Validated
+        TxtTemplatePath_TextChanged(Nothing, EventArgs.Empty)
     End Sub
 
     Private Sub TxtFilePath_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) _

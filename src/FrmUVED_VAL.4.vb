@@ -102,8 +102,8 @@ Partial Public Class FrmUVED_VAL
 
         gPathTemplate = ""
 
-        ' Typed text is applied when the box is left (see TxtTemplatePath_Validated).
-        If Me.TxtTemplatePath.Modified Then Exit Sub
+        ' While the box has focus the text may be a partial path, so the check waits for Validated.
+        If sender IsNot Nothing AndAlso TxtTemplatePath.Focused Then Exit Sub
 
         If Me.TxtTemplatePath.Text.Trim.Length > 0 Then
             If System.IO.Directory.Exists(Me.TxtTemplatePath.Text.Trim) Then
@@ -148,10 +148,7 @@ Partial Public Class FrmUVED_VAL
     End Sub
 
     Private Sub TxtTemplatePath_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtTemplatePath.Validated
-        If Me.TxtTemplatePath.Modified Then
-            Me.TxtTemplatePath.Modified = False
-            TxtTemplatePath_TextChanged(sender, e)
-        End If
+        TxtTemplatePath_TextChanged(Nothing, EventArgs.Empty)
     End Sub
 
     Private Sub TxtFilePath_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtFilePath.TextChanged
