@@ -5,8 +5,8 @@ Imports System.Text.RegularExpressions
 
 Public Class FrmZARUBEZH_SCHETD
   ''' <summary>
-  ''' Set to True only at the end of the constructor. If a lookup list fails to load, the
-  ''' constructor exits early and this stays False.
+  ''' Set to True only at the end of the constructor. If a lookup list or, for Action.Edit, the
+  ''' account fails to load, the constructor exits early and this stays False.
   ''' </summary>
   Public ReadOnly CanShow As Boolean = False
   Private _userOperation As Action
@@ -70,7 +70,7 @@ Public Class FrmZARUBEZH_SCHETD
     Dim prClose As Boolean = False
 
     If userAction = Action.Edit Then
-      Fill(prClose)
+      If Not Fill(prClose) Then Exit Sub
       btn211PR.Visible = True
       gbFNSResults.Visible = True
     Else

@@ -181,6 +181,34 @@ Public Class Jobs03_ReferenceBooksTests
         Assert.Equal("DEUTDEFF", saved(0)("SWIFT").ToString())
     End Sub
 
+    ' 3.8 An account deleted after the list was read is not opened for editing: the list's «Изменить» says so and shows no
+    ' card.
+    <Fact>
+    Public Sub ForeignAccounts_EditOfADeletedAccountShowsNoCard()
+        Dim main = MainWindow()
+        Dim opened = 0
+        Dim texts As List(Of String)
+        Try
+            Dim client = CurrentClient(main, "ООО «Удалённый счёт»")
+            Dim schet = Insert(db.ConnectionString(), "ZARUBEZH_SCHET_INSERT", "@SCHET_ID", "@RESIDENT_ID", client, "@NAMEB", "Deutsche Bank AG",
+                               "@KODS", "276", "@N_SCHET", "DE89370400440532013002")
+            Using answers = New ModalAnswers().
+                Answer(Of FrmZARUBEZH_SCHET)(
+                    Sub(f)
+                        Rows(db.ConnectionString(), "ZARUBEZH_SCHET_DELETE", "@RESIDENT_ID", client, "@SCHET_ID", schet, "@UID", 1)
+                        f.btnEdit.PerformClick()
+                    End Sub).
+                Answer(Of FrmZARUBEZH_SCHETD)(Sub(f) opened += 1)
+                Run(main, "mnuZarubezhSchet_Click")
+                texts = answers.Texts
+            End Using
+        Finally
+            CloseMainWindow()
+        End Try
+        Assert.Equal(0, opened)
+        Assert.Contains(texts, Function(t) t.Contains("Вероятно, счёт был удалён."))
+    End Sub
+
     ' 3.9 Клиенты Банка → Контрагенты: a non-resident counterparty of the current client.
     <Fact>
     Public Sub Counterparties_Add()
