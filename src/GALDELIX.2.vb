@@ -91,6 +91,7 @@ Partial Module GALDELIX
                     Beep()
                     MsgBox("Ошибка открытия файла :" & vbCrLf & strFileName.Trim & vbCrLf & exFS.ToString, MsgBoxStyle.Exclamation, "Сообщение об ошибке")
                 End If
+                objWordApp.Quit(False)
                 GoTo LEND
             End Try
 
@@ -134,6 +135,8 @@ Partial Module GALDELIX
                     Beep()
                     MsgBox("Ошибка сохранения файла :" & vbCrLf & strFileName.Trim & vbCrLf & exFS.ToString, MsgBoxStyle.Exclamation, "Сообщение об ошибке")
                 End If
+                objDoc.Close(False)
+                objWordApp.Quit(False)
                 GoTo LEND
             End Try
 
@@ -214,6 +217,7 @@ LEND:
                     Beep()
                     MsgBox("Ошибка открытия файла :" & vbCrLf & strFileName.Trim & vbCrLf & exFS.ToString, MsgBoxStyle.Exclamation, "Сообщение об ошибке")
                 End If
+                objWordApp.Quit(False)
                 GoTo LEND
             End Try
 
@@ -239,14 +243,16 @@ LEND:
                 If strReplString.Length > 255 Then
                     ' Word rejects Find replacement text longer than 255 characters. Each match is
                     ' therefore selected and overwritten through Selection.Text, one at a time.
+                    objWordApp.Selection.HomeKey(6) ' wdStory
                     Do
                         objWordApp.Selection.Find.ClearFormatting()
-                        ' The loop ends only when a search finds nothing. If the replacement still
-                        ' contains the find string, each pass finds its own output again.
-                        objWordApp.Selection.Find.Execute(FindText:=aStructReplWord(i).FindString, Wrap:=1)
+                        ' The loop ends when a forward search finds nothing more. Each search
+                        ' starts after the text just inserted, so that text is not found again.
+                        objWordApp.Selection.Find.Execute(FindText:=aStructReplWord(i).FindString, Forward:=True, Wrap:=0)
                         If objWordApp.Selection.Find.Found = True Then
                             ' Удаляем контекст поиска и устанавливаем контект замены
                             objWordApp.Selection.Text = aStructReplWord(i).ReplString
+                            objWordApp.Selection.Collapse(0) ' wdCollapseEnd
                         End If
                     Loop Until objWordApp.Selection.Find.Found = False
                 Else
@@ -278,6 +284,8 @@ LEND:
                     Beep()
                     MsgBox("Ошибка сохранения файла :" & vbCrLf & strFileName.Trim & vbCrLf & exFS.ToString, MsgBoxStyle.Exclamation, "Сообщение об ошибке")
                 End If
+                objDoc.Close(False)
+                objWordApp.Quit(False)
                 GoTo LEND
             End Try
 
@@ -339,6 +347,7 @@ LEND:
                     Beep()
                     MsgBox("Ошибка открытия файла :" & vbCrLf & strFileName.Trim & vbCrLf & exFS.ToString, MsgBoxStyle.Exclamation, "Сообщение об ошибке")
                 End If
+                objWordApp.Quit(False)
                 GoTo LEND
             End Try
 
@@ -348,7 +357,7 @@ LEND:
             ' то сохраняем его в ту же папку в которой находится UVED_InLetters.doc
             If strFileNameUVED_InLetters_pdf.Trim.Length = 0 Then
                 ' When no PDF path is given, the output goes next to the source document.
-                strFileNameUVED_InLetters_pdf = strFileName
+                strFileNameUVED_InLetters_pdf = System.IO.Path.ChangeExtension(strFileName.Trim, ".PDF")
             End If
 
             ' Изменяем расширение имени файла на "PDF"
@@ -374,12 +383,14 @@ LEND:
                     Beep()
                     MsgBox("Ошибка сохранения файла :" & vbCrLf & strFileNameUVED_InLetters_pdf.Trim & vbCrLf & exFS.ToString, MsgBoxStyle.Exclamation, "Сообщение об ошибке")
                 End If
+                objDoc.Close(False)
+                objWordApp.Quit(False)
                 GoTo LEND
             End Try
 
             ' Закрываем активный документ и приложение MS Word
             objDoc.Close(True)
-            ' Quit is called only after a successful export; any failure has already jumped to
+            ' A failure closes the document and quits Word before jumping to
             ' LEND.
             objWordApp.Quit(True)
 

@@ -352,6 +352,23 @@ Namespace WordAutomation
             End Get
         End Property
 
+        ' Only Unit 6 (wdStory) is called: the selection moves, empty, to the start of the document.
+        Public Function HomeKey(Optional ByVal Unit As Object = Nothing, Optional ByVal Extend As Object = Nothing) As Integer
+            Dim moved As Integer = Start
+            Start = 0
+            [End] = 0
+            Return moved
+        End Function
+
+        ' Direction 0 (wdCollapseEnd) empties the selection at its end; otherwise (wdCollapseStart) at its start.
+        Public Sub Collapse(Optional ByVal Direction As Object = Nothing)
+            If Direction IsNot Nothing AndAlso Not TypeOf Direction Is Reflection.Missing AndAlso CInt(Direction) = 0 Then
+                Start = [End]
+            Else
+                [End] = Start
+            End If
+        End Sub
+
         ' The tables the selection lies in or runs through, outermost first.
         Public ReadOnly Property Tables As Tables
             Get
