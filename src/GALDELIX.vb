@@ -60,7 +60,9 @@ Partial Module GALDELIX
         Thread.CurrentThread.CurrentCulture = New CultureInfo("en-US")
         Thread.CurrentThread.CurrentCulture.DateTimeFormat = strDateFormatInfo1
         Thread.CurrentThread.CurrentCulture.NumberFormat = strNumberFormatInfo1
-        Dim Excel As Object = CreateObject("Excel.Application")
+        Dim Excel As Object = Nothing
+        Try
+        Excel = CreateObject("Excel.Application")
         Dim mybook As Object
         Dim MySheet As Object
         mybook = Excel.Workbooks.Add()
@@ -229,6 +231,14 @@ Partial Module GALDELIX
             ' This is reached with a live instance only when SaveAs failed, so Excel is not left
             ' running after an error.
             If Not Excel Is Nothing Then
+                Excel.Quit()
+                Excel = Nothing
+            End If
+        End Try
+        Finally
+            Thread.CurrentThread.CurrentCulture = curCult
+            If Not Excel Is Nothing Then
+                Excel.DisplayAlerts = False
                 Excel.Quit()
                 Excel = Nothing
             End If
