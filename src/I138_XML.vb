@@ -206,18 +206,21 @@ Module I138_XML
         colComboData.Add(New KeyValuePair(Of String, Integer)("2 - ПС направлен банком ПС резиденту в электронном виде", 2))
         Dim selIndex As Integer
 
-        ' These indexes count the empty item that is added at position 0 by default. An unknown
+        ' These indexes count the empty item at position 0 when it was added. An unknown
         ' value is inserted right after it, with -1, and selected.
         Select Case value
             Case "1"
-                selIndex = 1
+                selIndex = If(insertEmptyItem, 1, 0)
             Case "2"
-                selIndex = 2
+                selIndex = If(insertEmptyItem, 2, 1)
             Case String.Empty
+                If Not insertEmptyItem Then
+                    colComboData.Insert(0, New KeyValuePair(Of String, Integer)("", 0))
+                End If
                 selIndex = 0
             Case Else
-                colComboData.Insert(1, New KeyValuePair(Of String, Integer)(value & " - неизвестный способ направления", -1))
-                selIndex = 1
+                colComboData.Insert(If(insertEmptyItem, 1, 0), New KeyValuePair(Of String, Integer)(value & " - неизвестный способ направления", -1))
+                selIndex = If(insertEmptyItem, 1, 0)
         End Select
 
         cb.DataSource = colComboData
