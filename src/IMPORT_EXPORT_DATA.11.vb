@@ -225,7 +225,9 @@ Partial Module IMPORT_EXPORT_DATA
             'Добавление выполнено успешно, возвращается Идентификатор 
             InPartBankInsert = Convert.ToInt32(cmd.Parameters("@IN_PART_BANK_ID").Value)
         Catch ex As Exception
-
+            WriteTab(sw)
+            WriteRow(sw, ex.ToString)
+            InPartBankInsert = -1 'добавление не выполнено
         Finally
             gConString.Close()
         End Try
@@ -257,6 +259,7 @@ Partial Module IMPORT_EXPORT_DATA
         Dim sNPP As String = ""
         Dim typeCalc As Boolean
         Dim PD_ID As Integer
+        Dim bRowErr As Boolean = False
 
 
         ReDim strLoad_Document(0)
@@ -275,6 +278,9 @@ Partial Module IMPORT_EXPORT_DATA
         For jStr = 1 To iCOUNT_ROW
             iStrNum = (-1)
             kASSET_PASSIVE = False
+            kKor = False
+            sNPP = ""
+            sD_PRED = ""
             ReDim Preserve strLoad_Document(0)
             For ii = 0 To arLoad_DOC.Length - 1
                 If arLoad_DOC(ii).NameTable = sTableName And arLoad_DOC(ii).Row = jStr Then
@@ -314,6 +320,7 @@ Partial Module IMPORT_EXPORT_DATA
                     typeCalc = Spr_ConfirmInsertDT(strLoad_Document, sw, intRESIDENT_ID, intPS_ID, intSPR_ID, intDOG_ID, intDOG_NPP, jStr.ToString)
                     If typeCalc = False Then
                         SPR_CONFIRM_INSERT_UPDATE = 2
+                        bRowErr = True
                     Else
                         If intSPR_NPP > 0 Then
                             SPR_CONFIRM_INSERT_UPDATE = 1
@@ -325,6 +332,7 @@ Partial Module IMPORT_EXPORT_DATA
                     typeCalc = Spr_ConfirmInsert(strLoad_Document, sw, intRESIDENT_ID, intPS_ID, intSPR_ID, intDOG_ID, intDOG_NPP, jStr.ToString)
                     If typeCalc = False Then
                         SPR_CONFIRM_INSERT_UPDATE = 2
+                        bRowErr = True
                     Else
                         If intSPR_NPP > 0 Then
                             SPR_CONFIRM_INSERT_UPDATE = 1
@@ -340,6 +348,9 @@ Partial Module IMPORT_EXPORT_DATA
             End If
         Next
 
+        If bRowErr Then
+            SPR_CONFIRM_INSERT_UPDATE = 2
+        End If
 
     End Function
 
