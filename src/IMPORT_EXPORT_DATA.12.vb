@@ -39,6 +39,7 @@ Partial Module IMPORT_EXPORT_DATA
 
         Dim first As Integer = 0
         Dim last As Integer = -1
+        Dim blnErr As Boolean = False
 
         ReDim strOne_IN_PART(0)
 
@@ -88,8 +89,9 @@ Partial Module IMPORT_EXPORT_DATA
 
             If iPARTNER_ID = 0 Then
 
-                If InPartInsert(strOne_IN_PART, NPP_DOC, sw, intRESIDENT_ID, arDOG_IN_PART_ID) = 0 Then
+                If InPartInsert(strOne_IN_PART, NPP_DOC, sw, intRESIDENT_ID, arDOG_IN_PART_ID) <= 0 Then
                     IN_PART_INSERT_UPDATE = 2
+                    blnErr = True
                 Else
                     IN_PART_INSERT_UPDATE = 0
                     If (intPARTNER_ID = 0) And (strOne_IN_PART(0).Row = 1) Then
@@ -107,6 +109,8 @@ Partial Module IMPORT_EXPORT_DATA
             End If
 
         Next
+
+        If blnErr Then IN_PART_INSERT_UPDATE = 2
 
     End Function
 
@@ -454,6 +458,7 @@ Partial Module IMPORT_EXPORT_DATA
             If intSPR_ID > 0 Then
                 If Spr_RubInsert(strOne_SPR_RUB, sw, intRESIDENT_ID, intSCHET_ID, intSPR_ID, k.ToString) = False Then
                     SPR_RUB_INSERT_UPDATE = 2
+                    Exit Function
                 Else
                     If (intSPR_NPP > 0) Then
                         SPR_RUB_INSERT_UPDATE = 1
