@@ -26,6 +26,7 @@ Partial Module IMPORT_EXPORT_DATA
         ReDim arLoad_DOC_MASSIVE(0)
 
         Dim iRC As Integer = -1
+        Dim blnFailed As Boolean = False
         Dim s_NameTable As String
         s_NameTable = "SPR_VAL_OPR"
 
@@ -38,8 +39,7 @@ Partial Module IMPORT_EXPORT_DATA
         'количество строк в стостоянии
         For j = 0 To (arLoad_DOC.Length - 1)
             ' Rows are numbered from 1, and the highest row number found sets how many certificate
-            ' rows are loaded. Gaps in numbering still get an iteration, with whatever fields
-            ' match that number.
+            ' rows are loaded. Row numbers with no fields are skipped in the loop below.
             If arLoad_DOC(j).NameTable = s_NameTable AndAlso arLoad_DOC(j).Row > intCount_ROW Then
                 intCount_ROW = arLoad_DOC(j).Row
             End If
@@ -62,14 +62,16 @@ Partial Module IMPORT_EXPORT_DATA
                     arLoad_DOC_MASSIVE(iRC) = arLoad_DOC(j)
                 End If
             Next j
+            If iRC < 0 Then Continue For
             '*************************************************************
             ' добавление строки в таблицу платеж
             If intSPR_ID > 0 Then
-                ' Each row overwrites the function result, so the value returned reflects only the
-                ' last row processed. An earlier failure is visible only in the log.
+                ' Each row sets the function result, but a failure on any row is kept and
+                ' returned as 2 after the loop.
                 If Not Spr_Val_OprInsert(arLoad_DOC_MASSIVE, sw, intRESIDENT_ID, intSPR_ID, cnt.ToString, intSCHET_ID) Then
                     ' добавление строки не прошло
                     SPR_VAL_OPR_INSERT_UPDATE = 2
+                    blnFailed = True
                 Else
                     ' добавление строки прошло
                     If intSPR_NPP > 0 Then
@@ -86,8 +88,10 @@ Partial Module IMPORT_EXPORT_DATA
                                         "не определен SPR_ID. " & _
                                         "Загрузка ВО  порядковый № " & (cnt).ToString & " прервана.")
                 SPR_VAL_OPR_INSERT_UPDATE = 2
+                blnFailed = True
             End If
         Next cnt
+        If blnFailed Then SPR_VAL_OPR_INSERT_UPDATE = 2
 
     End Function
     Private Function Spr_Val_OprInsert(ByVal arLoad_DOC() As strLoad_Document, ByVal sw As System.IO.StreamWriter, ByVal intRESIDENT_ID As Integer, ByRef intSPR_ID As Integer, ByVal sNPP As String, ByVal intSCHET_ID As Integer) As Boolean
@@ -316,8 +320,8 @@ Partial Module IMPORT_EXPORT_DATA
 
                 WriteTab(sw)
                 WriteRow(sw, strErr & " Загрузка Платежа прервана.")
-                ' -1 marks a rejection that has already been logged. An exception instead leaves
-                ' the result at 0 and writes nothing to the log.
+                ' -1 marks a rejection that has already been logged. An exception is logged and
+                ' also returns -1.
                 Return -1
             End If
 
@@ -325,6 +329,9 @@ Partial Module IMPORT_EXPORT_DATA
             InPartBankUpdate = intIN_PART_BANK_ID
 
         Catch ex As Exception
+            WriteTab(sw)
+            WriteRow(sw, ex.ToString & " Загрузка Платежа прервана.")
+            Return -1
         Finally
             gConString.Close()
         End Try
@@ -388,8 +395,8 @@ Partial Module IMPORT_EXPORT_DATA
                 WriteRow(sw, strErr & " Загрузка Платежа прервана.")
                 Return -1
             End If
-            ' The new partner id comes only from the output parameter. A rejection returns -1, and
-            ' an exception returns 0.
+            ' The new partner id comes only from the output parameter. A rejection or an
+            ' exception returns -1.
             InPartInsert = Convert.ToInt32(cm.Parameters.Item("@PARTNER_ID").Value)
             ' The caller's array must already be allocated, because UBound is taken on it. It
             ' grows by one element, and only PARTNER_ID is filled on the new element.
@@ -397,6 +404,9 @@ Partial Module IMPORT_EXPORT_DATA
             arDOG_IN_PART_ID(UBound(arDOG_IN_PART_ID)).PARTNER_ID = Convert.ToInt32(cm.Parameters.Item("@PARTNER_ID").Value)
 
         Catch ex As Exception
+            WriteTab(sw)
+            WriteRow(sw, ex.ToString & " Загрузка Платежа прервана.")
+            Return -1
         Finally
             gConString.Close()
         End Try
@@ -466,6 +476,9 @@ Partial Module IMPORT_EXPORT_DATA
             InPartUpdate = intPARTNER_ID
 
         Catch ex As Exception
+            WriteTab(sw)
+            WriteRow(sw, ex.ToString & " Загрузка Платежа прервана.")
+            Return -1
         Finally
             gConString.Close()
         End Try
@@ -496,7 +509,7 @@ Partial Module IMPORT_EXPORT_DATA
             cm.Parameters.Add(New SqlParameter("@BANK_ID", gBANK_ID))
             cm.Parameters.Add(New SqlParameter("@RESIDENT_ID", intRESIDENT_ID))
             ' The setting must hold an integer. Other text makes CInt throw, which ends in the
-            ' Catch with a result of 0.
+            ' Catch, where it is logged and -1 is returned.
             cm.Parameters.Add(New SqlParameter("@TYPE_BY_MASK", CInt(s)))
             cm.Parameters.Add(New SqlParameter("@UID", User.UID))
             For j = 0 To (arLoad_OPLATA.Length - 1)
@@ -533,13 +546,15 @@ Partial Module IMPORT_EXPORT_DATA
 
                 WriteTab(sw)
                 WriteRow(sw, strErr & " Загрузка Платежа прервана.")
-                ' -1 marks a logged rejection. 0 results only from an exception, and nothing is
-                ' written to the log in that case.
+                ' -1 marks a logged rejection. An exception is also logged and returns -1.
                 Return -1
             End If
             SchetInsert = Convert.ToInt32(cm.Parameters.Item("@SCHET_ID").Value)
 
         Catch ex As Exception
+            WriteTab(sw)
+            WriteRow(sw, ex.ToString & " Загрузка Платежа прервана.")
+            Return -1
         Finally
             gConString.Close()
         End Try
