@@ -815,6 +815,7 @@ Partial Module IMPORT_EXPORT_DATA
 							End If
 
 							UKInsertUpdate = -1
+							Throw New Exception("Ошибка при добавлении информации о третьем лице: " & r.Error.ToString)
 						End If
 
 						' Codes 10, 30, 90 and 100 abort with a fixed message. Any other non-zero
@@ -898,6 +899,7 @@ Partial Module IMPORT_EXPORT_DATA
 							Call WriteEnter(sw)
 							Call WriteRow(sw, STR_ERR & vbCrLf & " Загрузка УК прервана.")
 							UKInsertUpdate = -1
+							Throw New Exception("Ошибка при добавлении информации о третьем лице." & IIf(STR_ERR.Length > 0, vbCrLf & vbCrLf & STR_ERR, ""))
 						End If
 					End If
 				Next
