@@ -425,8 +425,8 @@ Partial Module IMPORT_EXPORT_DATA
                 If Not Common.gblnOnlyErrorToProt Then
                     WriteTab(sw)
                     WriteRow(sw, "* " & IIf(blnNew, "Добавлен УК №", "Изменен УК №") & sN_PS & " Клиента Банка - " & VK.Read_ResidentsName_by_ID(intRESIDENT_ID))
-                    Load_Documents = IIf(blnNew, 0, 1)
                 End If
+                Load_Documents = IIf(blnNew, 0, 1)
 
                 ' Only an existing registration record loses its authorisation; a new one is left
                 ' as created.
