@@ -67,7 +67,7 @@ Partial Module IMPORT_EXPORT_DATA
                 DS_Check.Reset()
                 da.Fill(DS_Check)
                 If DS_Check.Tables(1).Rows(0).Item("ERRORS_OUT").ToString.Trim.Length > 0 Then
-                    sError = DS_Check.Tables(1).Rows(0).Item("ERRORS_OUT").ToString
+                    sError = sError & DS_Check.Tables(1).Rows(0).Item("ERRORS_OUT").ToString
                 End If
                 If Not IsDBNull(DS_Check.Tables(0).Rows(0).Item("PARTNER_ID_OUT")) Then
                     If prProcessing_IN_PARTNER Or arLoad_DOC(0).LoadDoc = "OPLATA" Then
