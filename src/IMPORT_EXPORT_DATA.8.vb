@@ -104,7 +104,7 @@ Partial Module IMPORT_EXPORT_DATA
       If fIsError Then CheckLogicOnServerSPR_VAL_OPR = "!" & CheckLogicOnServerSPR_VAL_OPR
 
     Catch ex As Exception
-      CheckLogicOnServerSPR_VAL_OPR = ex.ToString
+      CheckLogicOnServerSPR_VAL_OPR = "!" & ex.ToString
     End Try
   End Function
 
@@ -196,7 +196,7 @@ Partial Module IMPORT_EXPORT_DATA
       If fIsError Then CheckLogicOnServerSPR_RUB = "!" & CheckLogicOnServerSPR_RUB
 
     Catch ex As Exception
-      CheckLogicOnServerSPR_RUB = ex.ToString
+      CheckLogicOnServerSPR_RUB = "!" & ex.ToString
     End Try
   End Function
 
@@ -228,7 +228,7 @@ Partial Module IMPORT_EXPORT_DATA
       If Not IsDBNull(DS_Check.Tables(0).Rows(0)("RESIDENT_ID_OUT")) Then intRESIDENT_ID = Convert.ToInt32(DS_Check.Tables(0).Rows(0)("RESIDENT_ID_OUT"))
 
     Catch ex As Exception
-      CheckLogicOnServerResidents = ex.ToString
+      CheckLogicOnServerResidents = "!" & ex.ToString
     End Try
   End Function
 
