@@ -115,7 +115,7 @@ Partial Module IMPORT_EXPORT_DATA
                         Case "FLP_PRIZ" : .AddWithValue("@FLP_PRIZ", If(arLoad_Doc(i).Value.Trim.Length > 0, arLoad_Doc(i).Value, System.DBNull.Value))
 
                         Case Else
-                            .AddWithValue(" @" & arLoad_Doc(i).NameColumn, arLoad_Doc(i).Value)
+                            .AddWithValue("@" & arLoad_Doc(i).NameColumn, arLoad_Doc(i).Value)
                     End Select
                 End If
             Next
