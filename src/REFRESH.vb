@@ -156,6 +156,7 @@ Module REFRESH
                     Exit Select
             End Select
         End While
+        FindForm.Dispose()
 
     End Sub
 End Module
