@@ -43,6 +43,7 @@ Public Class Stamp
         gr.Clear(Color.White)
         Dim rectPen = New Pen(cRectangleColor)
         gr.DrawRectangle(rectPen, 1, 1, iWidth, iHeight)
+        rectPen.Dispose()
         Dim sf = New StringFormat()
         sf.Alignment = StringAlignment.Center
         Dim iPosH As Integer = iSeparation
@@ -51,8 +52,10 @@ Public Class Stamp
             textBrush = New SolidBrush(element.cColor)
             ' Centre alignment makes iWidth/2 the middle of each line.
             gr.DrawString(element.sText, element.fFont, textBrush, CSng(iWidth / 2), iPosH, sf)
+            textBrush.Dispose()
             iPosH += element.iHeight + iSeparation
         Next
+        gr.Dispose()
 
         Return bImage
 
@@ -72,6 +75,7 @@ Public Class Stamp
             ' Measured sizes are truncated to whole pixels.
             iWidth = CInt(Int(g.MeasureString(sText, fFont).Width))
             iHeight = CInt(Int(g.MeasureString(sText, fFont).Height))
+            g.Dispose()
             img.Dispose()
         End Sub
 
