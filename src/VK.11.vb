@@ -346,6 +346,7 @@ Partial Module VK
         Catch ex As Exception
             ret = -10
             MsgBox("Ошибка формирования файла" & vbNewLine & sPath & vbNewLine & vbNewLine & ex.Message, MsgBoxStyle.Exclamation, "Сообщение об ошибке")
+            FileCloseKill(sPath, nFile)
             Return ret
         End Try
 
