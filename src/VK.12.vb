@@ -729,6 +729,7 @@ Partial Module VK
         Catch ex As Exception
             nRetCode = -10
             MsgBox("Ошибка формирования файла" & vbNewLine & sFullFile & vbNewLine & vbNewLine & ex.Message, vbExclamation, "Сообщение об ошибке")
+            FileCloseKill(sFullFile, intFile_num)
             Return nRetCode
         End Try
         Try
