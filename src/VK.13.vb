@@ -966,7 +966,7 @@ Partial Module VK
         Catch ex As Exception
             iRes = -10
             MsgBox("Ошибка формирования файла" & vbNewLine & sFileName & vbNewLine & vbNewLine & ex.Message, MsgBoxStyle.Exclamation, "Сообщение об ошибке")
-            Return iRes
+            GoTo FileCloseKill
         End Try
 
         Try
@@ -982,8 +982,8 @@ Partial Module VK
         iRes = 0
         Return iRes
 
-' Reached only through GoTo after a reader failure; the success path returns above, and iRes
-' already holds the mapped code.
+' Reached only through GoTo after a reader failure or a build error; the success path returns
+' above, and iRes already holds the mapped code.
 FileCloseKill:
         FileCloseKill(sFileName, FF)
         Return iRes
