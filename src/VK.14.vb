@@ -1003,6 +1003,7 @@ Partial Module VK
         Catch ex As Exception
             Make_XML_VBK_KONTRAKT_181I_6663U = -10
             VB.MsgBox("Ошибка формирования файла" & vbCrLf & strFile & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "Сообщение об ошибке")
+            FileCloseKill(strFile, iFF)
 
             Exit Function
         End Try
