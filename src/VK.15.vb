@@ -503,6 +503,7 @@ Partial Module VK
             MsgBox("Ошибка формирования файла" & vbNewLine & _
                     strPath & vbNewLine & vbNewLine & _
                     ex.Message, MsgBoxStyle.Exclamation, "Сообщение об ошибке")
+            FileCloseKill(strPath, intFile)
             Exit Function
         End Try
 
