@@ -657,7 +657,7 @@ Partial Module VK
             MsgBox("Ошибка формирования файла" & vbCrLf & sFileName _
                     & vbCrLf & vbCrLf & ex.Message, _
                     MsgBoxStyle.Exclamation, "Сообщение об ошибке")
-            GoTo make_end
+            GoTo make_error
         End Try
 
         ' FileClose comes first, so the creation time below is stamped on the finished file. A
@@ -681,8 +681,8 @@ Partial Module VK
         iRet = 0
 
         Return iRet
-' Reached only from reader failures. At that point the XML declaration and the TRANSPORT opening
-' are already printed and the file is still open. The path and file number are handed to
+' Reached from reader failures and from exceptions while reading or building. At that point the
+' file is still open. The path and file number are handed to
 ' FileCloseKill.
 make_error:
         FileCloseKill(sFileName, iFile)
