@@ -763,6 +763,7 @@ Partial Module VK
             Make_VBK_XML_KREDIT_138I = -10 '- Ошибка формирования файла
             MsgBox("Ошибка формирования файла" & vbNewLine &
                     path & vbNewLine & vbNewLine & ex.Message, MsgBoxStyle.Exclamation, "Сообщение об ошибке")
+            FileCloseKill(path, intFFF)
             Exit Function
         End Try
 
