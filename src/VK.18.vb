@@ -323,7 +323,7 @@ Partial Module VK
         End Try
 
         ' The number from FreeFile must be released by FileClose on success or FileCloseKill on a
-        ' reader failure.
+        ' reader or build failure.
         FileNumber = FreeFile()
 
 
@@ -1154,6 +1154,7 @@ Partial Module VK
             Make_XML_VBK_KREDIT_181I = -10
 
             MsgBox("Ошибка формирования файла" & vbNewLine & strFilePathName & vbNewLine & vbNewLine & eg.Message, MsgBoxStyle.Exclamation, "Сообщение об ошибке")
+            FileCloseKill(strFilePathName, FileNumber)
             Exit Function
 
         End Try
