@@ -1240,6 +1240,7 @@ Partial Module VK
             MsgBox("Ошибка формирования файла" & vbCrLf & _
                 sFullNameFile & vbCrLf & vbCrLf & ex.Message, _
                 MsgBoxStyle.Exclamation, "Сообщение об ошибке")
+            FileCloseKill(sFullNameFile, file_num)
             Return err_code
         End Try
 
