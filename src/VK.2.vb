@@ -297,7 +297,7 @@ Partial Module VK
             Try
                 YEAR = CInt(id)
 
-                If YEAR > Today.Year Then
+                If YEAR > Today.Year Mod 100 Then
                     Check_Format_PS = False
                     Message = "Некорректное значение года в номере УК."
                     Exit Function
