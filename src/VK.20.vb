@@ -23,7 +23,7 @@ Partial Module VK
         ' The number written in counts its own digits, so it gives the length of the finished
         ' block. Example: a 50-character trimmed block holding "&&&" has 47 other characters, and
         ' 47 plus 2 digits is 49. Putting "49" in place of "&&&" gives a 49-character result.
-        intLen = intLen + Len(Trim(intLen))
+        intLen = intLen + Len(Trim(intLen + Len(Trim(intLen))))
         For i = 1 To Len(strBlock)
             ' Only the first "&&&" is replaced, and the rest of the block is copied in one piece,
             ' including any later "&&&". With no placeholder, every character is copied and the
