@@ -222,7 +222,7 @@ Partial Module VK
                 If Convert.IsDBNull(dts.Tables(0).Rows(tr).Item("NAME")) Then
                     aTHIRD_PARTY_NAME(tr) = ""
                 Else
-                    aTHIRD_PARTY_NAME(tr) = dts.Tables(0).Rows(tr).Item("NAME").ToString.Trim
+                    aTHIRD_PARTY_NAME(tr) = ReplaceXml(dts.Tables(0).Rows(tr).Item("NAME").ToString.Trim)
                 End If
                 If Convert.IsDBNull(dts.Tables(0).Rows(tr).Item("INN")) Then
                     aTHIRD_PARTY_INN(tr) = ""
@@ -491,7 +491,7 @@ Partial Module VK
                         aD137(0) = ""
                         aD138(0) = ""
                         aD139(0) = ""
-                        aD140(0) = dts.Tables(0).Rows(i).Item("F2_R64_USL").ToString.Trim
+                        aD140(0) = ReplaceXml(dts.Tables(0).Rows(i).Item("F2_R64_USL").ToString.Trim)
 
                     Else
                         r = -4
