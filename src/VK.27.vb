@@ -394,7 +394,7 @@ Partial Module VK
                     If DBNull.Value.Equals(ds.Tables(0).Rows(i)("PRIM")) Then
                         aD499(i) = ""
                     Else
-                        aD499(i) = ds.Tables(0).Rows(i)("PRIM").ToString.Trim
+                        aD499(i) = ReplaceXml(ds.Tables(0).Rows(i)("PRIM").ToString.Trim)
                     End If
 
                     If DBNull.Value.Equals(ds.Tables(0).Rows(i)("REGNB")) Then

@@ -90,6 +90,40 @@ Public Class Jobs13_BuildTests
         Assert.Equal({2, 0, period(0), period(1), period(2)}, {CInt(logged("REPORT_TYPE")), CInt(logged("VBK_TYPE")), CInt(logged("YEAR")), CInt(logged("MONTH")), CInt(logged("DEKADE"))})
     End Sub
 
+    ' 13.17 (8-14 September 2024, a period no other case reports): a violation note (section IV.I) holding an ampersand is
+    ' written escaped.
+    <Fact>
+    Public Sub VbkLine13_WritesAViolationNoteEscaped()
+        Dim nPs As String = Nothing, psID As Integer
+        Dim client = ClientWithUk(nPs, psID)
+        Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@PS_ID", psID, "@NPP", 1, "@D_REFER", New Date(2024, 9, 9),
+               "@DIRECTION", "1", "@KODOP", "10100", "@VALP", "840", "@SUMP", 2500D, "@VALK", "840", "@SUMK", 2500D, "@KODS", "276", "@PRIZ_138", "2")
+        Rows(db.ConnectionString(), "VIOLATIONS_VBK_IV_I_INSERT", "@RESIDENT_ID", client, "@PS_ID", psID, "@DATE_VIOLATION", New Date(2024, 9, 9),
+               "@KOD_VAL", "840", "@SUM_VIOLATION", 100D, "@PRIM", "Term & sum")
+        Dim folder = NewFolder(), protocols = NewFolder()
+        Dim main = MainWindow()
+        Dim kept = Common.gPathProtokol
+        Common.gPathProtokol = protocols
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmSendCB_s10a)(
+                Sub(f)
+                    f.cmbYear.SelectedItem = "2024"
+                    f.cmbMonth.SelectedIndex = 8
+                    f.cmbPeriod.SelectedIndex = 1
+                    f.tbFilePath.Text = folder
+                    f.btnReport.PerformClick()
+                End Sub)
+                Run(main, "mnuVBKContract_s10a_Click")
+            End Using
+        Finally
+            CloseMainWindow()
+            Common.gPathProtokol = kept
+        End Try
+        Dim name = "VBK" & nPs.Substring(0, 8) & "_1000_0000_1_1_1000_0000.xml"
+        Dim xml = File.ReadAllText(Path.Combine(ArjExtracted(Path.Combine(folder, "VBK10000000_" & Format(Common.gBaseDate, "yyMMdd") & ".arj")), name))
+        Assert.Contains("<D499>Term &amp; sum</D499>", xml)
+    End Sub
+
     ' 13.18 6406-У → ВБК (контракты), строка 141: the UK closed on its card in the interval chosen is listed; its VBK is
     ' written, found valid in the protocol, logged with the archive's next number of the day and packed into that
     ' archive. (The credit agreements' item takes the same path.)
