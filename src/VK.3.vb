@@ -567,7 +567,7 @@ Partial Module VK
         Dim cIPC As Char
         CheckInvalidPathChars = True
         ' Проверка одного пути
-        For increment = 1 To sPath.Trim.Length
+        For increment = 1 To sPath.Length
             cIPC = CChar(Mid(sPath, increment, 1))
             For indexIPC = 0 To Path.GetInvalidPathChars.Length - 1
                 If cIPC = Path.GetInvalidPathChars(indexIPC) Then
