@@ -129,7 +129,7 @@ Partial Module VK
             If gPathTemp.Substring(gPathTemp.Length - 1, 1) = "\" Then gPathTemp = gPathTemp.Substring(0, gPathTemp.Length - 1)
             Dim sFileName As String = ""
 
-            Dim myClient As WebClient = New WebClient()
+            Using myClient As WebClient = New WebClient()
             ' The download uses the current Windows user's credentials.
             myClient.Credentials = CredentialCache.DefaultCredentials
 
@@ -141,7 +141,7 @@ Partial Module VK
             sFileName = gPathTemp & "\" & segments(UBound(segments))
             If File.Exists(sFileName) Then File.Delete(sFileName)
             myClient.DownloadFile(New Uri(sPath), sFileName)
-            myClient.Dispose()
+            End Using
 
             ' The PDF check runs after the download, so a PDF file is still saved to the temp
             ' folder.
