@@ -74,11 +74,11 @@ Partial Module VK
                 xsd = My.Resources.ufts_vbk2
         End Select
 
-        Dim schemas As New XmlSchemaSet()
-        Dim reader As XmlReader = XmlReader.Create(New IO.StringReader(xsd))
-        schemas.Add("", reader)
-
         Try
+            Dim schemas As New XmlSchemaSet()
+            Dim reader As XmlReader = XmlReader.Create(New IO.StringReader(xsd))
+            schemas.Add("", reader)
+
             ' Because a handler is given, schema violations are collected as messages and
             ' validation continues, so every error is listed rather than only the first.
             xmlContent.Validate(schemas, Sub(sender As Object, args As ValidationEventArgs) errors.Add(args.Message))
