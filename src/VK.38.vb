@@ -362,7 +362,7 @@ Partial Module VK
                     ' Get the response of the internet address
                     ' When the program hits this line, it waits for the file to be downloaded.
                     ' When this line is finished running, response contains the file, and all the information about the file.
-                    Dim resp As Net.HttpWebResponse = req.GetResponse()
+                    Using resp As Net.HttpWebResponse = req.GetResponse()
 
                     Dim ms As System.IO.Stream
 
@@ -400,6 +400,7 @@ Partial Module VK
                         BCCAS.Message.Error("Ошибка сохранения документа" & vbNewLine & path & vbNewLine & "в файл" & vbNewLine & saveFullFileName, ex, caption)
                         Return ""
                     End Try
+                    End Using
 
                 Catch ex As Exception
                     ' Also reached for HTTP error statuses, which make GetResponse throw
