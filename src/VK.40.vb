@@ -681,7 +681,7 @@ Partial Module VK
         Catch becauseExp As Exception
             Make_XML_172U = -10
             MsgBox("Ошибка формирования файла" & vbNewLine & sFile & vbNewLine & vbNewLine & becauseExp.Message, MsgBoxStyle.Exclamation, "Сообщение об ошибке")
-            Exit Function
+            GoTo err_
 
         End Try
 
