@@ -418,7 +418,8 @@ Partial Module VK
             DV = ReadDS.Tables(0).DefaultView
             ' The filter keeps only the banks listed for the current user, so the count below and
             ' the returned view see just those rows, not everything BANKS_SELECT returned.
-            DV.RowFilter = String.Format("BANK_ID in ({0})", String.Join(Of Integer)(",", BCCAS.Current.User.Banks))
+            Dim bankList As String = String.Join(Of Integer)(",", BCCAS.Current.User.Banks)
+            DV.RowFilter = If(bankList.Length = 0, "1 = 0", String.Format("BANK_ID in ({0})", bankList))
 
             If DV.Count <= 0 Then
                 'таблица фактически содержала 0 строк
