@@ -595,7 +595,8 @@ Partial Module VK
                 If KODOP = "11100" Or _
                     KODOP = "21100" Or _
                     KODOP = "23100" Or _
-                    KODOP = "23110" Then IsOplataAdvance = True
+                    KODOP = "23110" Or _
+                    KODOP = "21300" Then IsOplataAdvance = True
             End If
         End If
 
