@@ -49,7 +49,7 @@ Partial Module VK
                     strY = Mid(PS_Part, 1, 2)
                     Try
                         Y = CInt(strY)
-                        If Y > Today.Year Then
+                        If Y > Today.Year Mod 100 Then
                             Check_Format_PS_by_Part = False
                             Message = "Некорректное значение года в номере УК ( ПС )"
                             Exit Function
