@@ -374,7 +374,7 @@ Partial Module VK
             CMD_SDA.Fill(DS)
 
             If DS.Tables(0).Rows.Count > 0 Then
-                If DS.Tables(0).Rows(0).Item("PRIZ_138") = "1" Then
+                If DS.Tables(0).Rows(0).Item("PRIZ_138").ToString = "1" Then
                     IsSPR_138I = True
                 Else
                     IsSPR_138I = False
@@ -429,7 +429,7 @@ Partial Module VK
             CMD_SDA.Fill(DS)
 
             If DS.Tables(0).Rows.Count > 0 Then
-                If DS.Tables(0).Rows(0).Item("PRIZ_138") = "1" Then
+                If DS.Tables(0).Rows(0).Item("PRIZ_138").ToString = "1" Then
                     If Not Convert.IsDBNull(DS.Tables(0).Rows(0).Item("D_PRED_BANK")) Then
                         ' The column is formatted dd.MM.yyyy to match the form of the literal, and
                         ' both sides pass through Common.FormatDateForEqual, so the comparison is

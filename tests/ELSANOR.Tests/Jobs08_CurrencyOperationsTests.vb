@@ -100,4 +100,19 @@ Public Class Jobs08_CurrencyOperationsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ViewCertificateWithoutInstructionMark_ShowsTheOldFormQuietly() ' 8.7 on a certificate of before 138-И
+        Using jobs As New DocumentJobs(db)
+            ' No PRIZ_138: the certificate's instruction mark was never written.
+            jobs.Insert("SPR_VAL_OPR_INSERT", "@VO_ID", "@RESIDENT_ID", jobs.ResidentID, "@SPR_ID", 9, "@NPP", 1,
+                        "@N_UVED", "16", "@D_UVED", New Date(2011, 4, 1), "@D_SPR", New Date(2011, 4, 1),
+                        "@DIRECTION", "1", "@KODOP", "11030", "@VALP", "840", "@SUMP", 10D, "@VALK", "840", "@SUMK", 10D)
+            Dim frm = jobs.Open(Of FrmMDI_VO)(MDI.MDIForm.VO)
+
+            jobs.Answering(Sub() frm.View())
+
+            Assert.Empty(jobs.Messages)
+        End Using
+    End Sub
+
 End Class
