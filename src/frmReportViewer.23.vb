@@ -132,10 +132,13 @@ Partial Public Class FrmReportViewer
             Case 1
                 ' Collated copies of pages 1 through 9999, so longer reports are cut off after
                 ' page 9999.
-                C1.PrintToPrinter(Copies, True, 1, 9999)
-                ' Printed and exported reports are released here. The viewer case keeps its
-                ' report.
-                C1.Dispose()
+                Try
+                    C1.PrintToPrinter(Copies, True, 1, 9999)
+                Finally
+                    ' Printed and exported reports are released here. The viewer case keeps its
+                    ' report.
+                    C1.Dispose()
+                End Try
             Case 2
                 Dim ExportFileExt As String
                 Dim ExportFormatA As ExportFormatType
@@ -167,7 +170,10 @@ Partial Public Class FrmReportViewer
                                   FileName & ExportFileExt + vbNewLine +
                                   "Возможно, файл открыт другой программой.", ex,
                                   "Отчет " & C1.ResourceName)
+                    C1.Dispose()
                 End Try
+            Case Else
+                C1.Dispose()
         End Select
 
     End Sub
@@ -287,8 +293,11 @@ Partial Public Class FrmReportViewer
                 Viewer.ReportSource = C1
             Case 1
                 ' Collated copies of pages 1 through 9999.
-                C1.PrintToPrinter(Copies, True, 1, 9999)
-                C1.Dispose()
+                Try
+                    C1.PrintToPrinter(Copies, True, 1, 9999)
+                Finally
+                    C1.Dispose()
+                End Try
             Case 2
                 Dim ExportFileExt As String
                 Dim ExportFormatA As ExportFormatType
@@ -316,7 +325,10 @@ Partial Public Class FrmReportViewer
                                   FileName & ExportFileExt + vbNewLine +
                                   "Возможно, файл открыт другой программой.", ex,
                                   "Отчет " & C1.ResourceName)
+                    C1.Dispose()
                 End Try
+            Case Else
+                C1.Dispose()
         End Select
 
     End Sub
