@@ -200,7 +200,7 @@ Partial Public Class FrmSPR_VAL_OPRD
                 If cmbPS.Text.Trim.Length = 22 Then POB = cmbPS.Text.Trim.Substring(19, 1) Else POB = "0"
 
                 Select Case POB
-                    Case 0
+                    Case "0"
                         POB_MSG = "Код вида валютной операции отсутствует в Перечне валютных операций клиентов уполномоченных банков."
                     Case "1", "2", "3", "4", "9"
                         POB_MSG = "Код вида валютной операции отсутствует в Перечне валютных операций клиентов уполномоченных банков или" & vbCrLf & "для указанного кода вида валютной операции снят признак использования в платежах по ПС (контракты)."
@@ -306,6 +306,9 @@ Partial Public Class FrmSPR_VAL_OPRD
                         GoTo MET0
                     End If
                 Catch ex As Exception
+                    Call Beep()
+                    MsgBox("Некорректное значение суммы.", MsgBoxStyle.Exclamation, Me.Text)
+                    .Focus()
                     GoTo MET0
                 End Try
             End If
@@ -370,6 +373,9 @@ Partial Public Class FrmSPR_VAL_OPRD
                         GoTo MET0
                     End If
                 Catch ex As Exception
+                    Call Beep()
+                    MsgBox("Некорректное значение суммы.", MsgBoxStyle.Exclamation, Me.Text)
+                    .Focus()
                     GoTo MET0
                 End Try
             End If
@@ -391,6 +397,9 @@ Partial Public Class FrmSPR_VAL_OPRD
                         GoTo MET0
                     End If
                 Catch ex As Exception
+                    Call Beep()
+                    MsgBox("Некорректное значение суммы.", MsgBoxStyle.Exclamation, Me.Text)
+                    .Focus()
                     GoTo MET0
                 End Try
             End If
