@@ -284,9 +284,12 @@ Public Class FrmStreamPrintGRAFIC_FILES
         ' row.
         Call StartWriteProtokol()
         If sw Is Nothing Then Exit Sub
-        MakeStreamPrint(PR_ShowProt)
-        System.GC.Collect()
-        CloseProtokol()
+        Try
+            MakeStreamPrint(PR_ShowProt)
+            System.GC.Collect()
+        Finally
+            CloseProtokol()
+        End Try
         ' The protocol file is always created, but it is opened only when at least one document
         ' failed.
         If PR_ShowProt Then
@@ -337,6 +340,10 @@ Public Class FrmStreamPrintGRAFIC_FILES
                         Exit Sub
                     End If
                 Catch ex As Exception
+                    Beep()
+                    MsgBox("Неверный путь к каталогу с файлами.", MsgBoxStyle.Exclamation, Me.Text)
+                    Me.tbPathToFile.Focus()
+                    Exit Sub
                 End Try
             End If
         End If
@@ -479,7 +486,12 @@ Public Class FrmStreamPrintGRAFIC_FILES
                     Dim FileName As String = System.IO.Path.GetFileName(sPath)
                     ' The original file name is kept and an existing file is overwritten. Two
                     ' documents with the same name end up as the last one copied.
-                    System.IO.File.Copy(sPath, PathToFolder + FileName, True)
+                    Try
+                        System.IO.File.Copy(sPath, PathToFolder + FileName, True)
+                    Catch ex As Exception
+                        Msg = "Ошибка при копировании файла: " + ex.Message
+                        Return False
+                    End Try
                 End If
 
             Case "2" ' BD
@@ -526,7 +538,12 @@ Public Class FrmStreamPrintGRAFIC_FILES
                 ' sPath is set before writing, but callers use it only when True is returned.
                 sPath = pName
                 ' FileMode.Create truncates an existing file of the same name.
-                fs = New IO.FileStream(pName, IO.FileMode.Create, IO.FileAccess.Write)
+                Try
+                    fs = New IO.FileStream(pName, IO.FileMode.Create, IO.FileAccess.Write)
+                Catch ex As Exception
+                    Msg = "Ошибка при записи файла на диск: " + ex.Message
+                    Return False
+                End Try
 
                 Try
                     fs.Write(bt, 0, iLen)
@@ -540,7 +557,7 @@ Public Class FrmStreamPrintGRAFIC_FILES
             Case "3" ' URL
                 Try
                     Dim sFilePath As String = ""
-                    Dim CLientWebBrowser As New System.Net.WebClient
+                    Using CLientWebBrowser As New System.Net.WebClient
                     CLientWebBrowser.Credentials = System.Net.CredentialCache.DefaultCredentials
 
                     ' The local name is the last path segment, so "/a/b/doc.pdf" is saved as
@@ -556,8 +573,7 @@ Public Class FrmStreamPrintGRAFIC_FILES
                     End If
 
                     CLientWebBrowser.DownloadFile(New Uri(sPath), sFilePath)
-
-                    CLientWebBrowser.Dispose()
+                    End Using
                 Catch ex As Exception
                     Msg = "Не удалось загрузить файл по URL-ссылке: " + vbCrLf + ex.ToString + "."
                     Return False

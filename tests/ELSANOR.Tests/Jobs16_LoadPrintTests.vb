@@ -62,6 +62,46 @@ Public Class Jobs16_LoadPrintTests
         End Try
     End Sub
 
+    ' 16.21 A copy whose file of that name in the folder is held open (in the viewer, say) goes to the protocol, and the
+    ' batch goes on to the next copy.
+    <Fact>
+    Public Sub StreamPrintECopies_ALockedFileGoesToTheProtocolAndTheNextCopyPrints()
+        Dim client = NewClient("Занятый файл", "7701000022")
+        Dim content = Text.Encoding.UTF8.GetBytes("скан " & client.Item2)
+        Dim uk = Jobs16_AcceptUkTests.TwoContractsWithUk(db.ConnectionString(), client.Item1, client.Item2)
+        For Each name In {"ustav.txt", "ustav2.txt"}
+            Insert(db.ConnectionString(), "GRAFIC_FILES_INSERT", "@FILES_ID", "@RESIDENT_ID", client.Item1, "@TYPE_DOC", "PS", "@PS_ID", uk(0),
+                   "@TYPE_SAVE", 2, "@NAME_FILE", name, "@PIC", content, "@EXTENSION", "TXT", "@NAME_DOC", "Устав")
+        Next
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "ecopies_" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        Dim main = MainWindow()
+        Dim protocols = gPathProtokol
+        gPathProtokol = folder
+        Try
+            Using answers = New ModalAnswers() With {.Yes = True},
+                  held = IO.File.Open(IO.Path.Combine(folder, "ustav.txt"), IO.FileMode.Create, IO.FileAccess.Write, IO.FileShare.None)
+                answers.Answer(Of FrmStreamPrintGRAFIC_FILES)(
+                    Sub(f)
+                        f.cmbResidents.SelectedIndex = f.cmbResidents.FindStringExact(client.Item2)
+                        f.cmbDOGOVOR.SelectedIndex = f.cmbDOGOVOR.FindString("Контракт № К-" & client.Item1 & "-1 ")
+                        f.BtnFilter.PerformClick()
+                        f.btnSelectAll.PerformClick()
+                        f.tbPathToFile.Text = folder
+                        f.btnPrint.PerformClick()
+                    End Sub)
+                Run(main, "mnuStreamingPrintGraficFiles_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Печать документов выполнена"))
+            End Using
+            Assert.Equal(content, IO.File.ReadAllBytes(IO.Path.Combine(folder, "ustav2.txt")))
+            Assert.Contains("Ошибка при записи файла на диск", IO.File.ReadAllText(IO.Directory.GetFiles(folder, "*_StreamPrintGRAFIC_FILES.txt").Single(), Text.Encoding.Default))
+        Finally
+            gPathProtokol = protocols
+            CloseMainWindow()
+            IO.Directory.Delete(folder, True)
+        End Try
+    End Sub
+
     ' 16.19 Stream printing of section I of the chosen UK to a folder, as a Word file: the file is named after the UK's
     ' number and holds the UK read for the form.
     <Fact>
