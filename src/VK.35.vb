@@ -48,6 +48,8 @@ Partial Module VK
                 Catch ex As Exception
                     resultPath = "" ' Не удалось сохранить изображение ЭП - пустая строка
                     Return resultPath
+                Finally
+                    bmp.Dispose()
                 End Try
                 resultPath = gPath_EP
             End If
@@ -557,6 +559,10 @@ Partial Module VK
             Message.Error("Ошибка чтения информации подтверждающего документа.", Info.Error, "Чтение информации ПД из базы данных")
             ' A failed query returns DBNull.Value, the same value a null column yields, so callers
             ' cannot tell the two apart.
+            Return DBNull.Value
+        End If
+
+        If Info.DT.Rows.Count = 0 Then
             Return DBNull.Value
         End If
 
