@@ -91,7 +91,7 @@ Partial Module IMPORT_EXPORT_DATA
             Next
 
         Catch exError As Exception
-            sError = exError.ToString
+            sError = "!" & exError.ToString
         End Try
         Return sError
     End Function
@@ -140,7 +140,7 @@ Partial Module IMPORT_EXPORT_DATA
                 SCHET_KODV = DS_Check.Tables(2).Rows(0).Item("KODV_OUT").ToString
             End If
         Catch exError As Exception
-            sError = exError.ToString
+            sError = "!" & exError.ToString
         End Try
         Return sError
     End Function
@@ -186,7 +186,7 @@ Partial Module IMPORT_EXPORT_DATA
                 intSCHET_ID = Convert.ToInt32(DS_Check.Tables(0).Rows(0).Item("SCHET_ID_OUT"))
             End If
         Catch exError As Exception
-            sError = exError.ToString
+            sError = "!" & exError.ToString
         End Try
         Return sError
     End Function
@@ -252,7 +252,7 @@ Partial Module IMPORT_EXPORT_DATA
             Next
 
         Catch exError As Exception
-            sError = exError.ToString
+            sError = "!" & exError.ToString
         End Try
         Return sError
     End Function
@@ -355,7 +355,7 @@ Partial Module IMPORT_EXPORT_DATA
             Next
 
         Catch exError As Exception
-            sError = exError.ToString
+            sError = "!" & exError.ToString
         End Try
         Return sError
     End Function
@@ -425,7 +425,7 @@ Partial Module IMPORT_EXPORT_DATA
             Next
 
         Catch exError As Exception
-            sError = exError.ToString
+            sError = "!" & exError.ToString
         End Try
         Return sError
     End Function
