@@ -488,7 +488,7 @@ Partial Module IMPORT_EXPORT_DATA
             End If
 
         Catch ex As Exception
-            CheckDoubleOnServer = ex.ToString
+            CheckDoubleOnServer = "!" & ex.ToString
         End Try
     End Function
 #End Region
