@@ -56,7 +56,7 @@ Partial Module IMPORT_EXPORT_DATA
             End If
 
         Catch ex As Exception
-            CheckLogicOnServerOplata = ex.ToString
+            CheckLogicOnServerOplata = "!" & ex.ToString
         End Try
     End Function
 
@@ -169,7 +169,7 @@ Partial Module IMPORT_EXPORT_DATA
             End If
 
         Catch ex As Exception
-            CheckLogicOnServerPS = ex.ToString
+            CheckLogicOnServerPS = "!" & ex.ToString
         End Try
     End Function
 
@@ -215,7 +215,7 @@ Partial Module IMPORT_EXPORT_DATA
             End If
 
         Catch ex As Exception
-            CheckLogicOnServerDogovor = ex.ToString
+            CheckLogicOnServerDogovor = "!" & ex.ToString
         End Try
     End Function
 
@@ -255,7 +255,7 @@ Partial Module IMPORT_EXPORT_DATA
             End If
 
         Catch ex As Exception
-            CheckLogicOnServerInPartBanks = ex.ToString
+            CheckLogicOnServerInPartBanks = "!" & ex.ToString
         End Try
     End Function
 
