@@ -101,7 +101,7 @@ Partial Module IMPORT_EXPORT_DATA
 
 
         Catch ex As Exception
-            CheckLogicOnServerZaim = ex.ToString
+            CheckLogicOnServerZaim = "!" & ex.ToString
         End Try
 
     End Function
@@ -184,7 +184,7 @@ Partial Module IMPORT_EXPORT_DATA
 
 
         Catch ex As Exception
-            CheckLogicOnServerGraf_Vozvr = ex.ToString
+            CheckLogicOnServerGraf_Vozvr = "!" & ex.ToString
         End Try
 
     End Function
@@ -275,7 +275,7 @@ Partial Module IMPORT_EXPORT_DATA
 
 
         Catch ex As Exception
-            CheckLogicOnServerTHIRD_PARTY = ex.ToString
+            CheckLogicOnServerTHIRD_PARTY = "!" & ex.ToString
         End Try
 
     End Function
@@ -387,7 +387,7 @@ Partial Module IMPORT_EXPORT_DATA
             If bFlag_propusk Then strERRORS_TOTAL = "!" & strERRORS_TOTAL
             CheckLogicOnServerSPR_CONFIRM = strERRORS_TOTAL
         Catch ex As Exception
-            CheckLogicOnServerSPR_CONFIRM = ex.ToString
+            CheckLogicOnServerSPR_CONFIRM = "!" & ex.ToString
         End Try
     End Function
 
