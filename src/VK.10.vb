@@ -11,7 +11,7 @@ Partial Module VK
   ''' Writes one contract passport report to sPathToFile\sNameFile and returns a code. 0 means
   ''' success. -4 means the file could not be opened, -10 that building or writing threw, and -8
   ''' that closing or stamping the file failed. -100 to -400 name the reader that failed; in those
-  ''' cases the file is handed to FileCloseKill.
+  ''' cases and on -10 the file is handed to FileCloseKill.
   ''' </summary>
   Public Function P364_Make_PS_XML(ByVal strN_PS As String,
                                  ByVal intRESIDENT_ID As Integer,
@@ -329,6 +329,7 @@ Partial Module VK
     Catch ex As Exception
       P364_Make_PS_XML = -10
       MsgBox("Ошибка формирования файла" & vbCrLf & xmlFile & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "Сообщение об ошибке")
+      FileCloseKill(xmlFile, XmlFileNum)
       Exit Function
     End Try
 
@@ -727,6 +728,7 @@ ERR_EXIT:
     Catch ex As Exception
       Make_PS_XML_KONTRAKT_138I = -10
       MsgBox("Ошибка формирования файла" & vbCrLf & xmlFile & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "Сообщение об ошибке")
+      FileCloseKill(xmlFile, XmlFileNum)
       Exit Function
     End Try
 
