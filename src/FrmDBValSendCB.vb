@@ -994,6 +994,7 @@ Public Class FrmDBValSendCB
         If Not KODOPisFinded Then
             MsgBox("Информация не найдена.", MsgBoxStyle.Information, frmFind.Text)
         End If
+        frmFind.Dispose()
 
     End Sub
 
