@@ -71,7 +71,9 @@ Partial Module IMPORT_EXPORT_DATA
             End If
             Return intSCHET_ID
         Catch ex As Exception
-
+            WriteTab(sw)
+            WriteRow(sw, "Ошибка при обновлении информации Счета. " & ex.Message & " Загрузка Платежа прервана.")
+            Return -1
         Finally
             gConString.Close()
         End Try
@@ -123,7 +125,9 @@ Partial Module IMPORT_EXPORT_DATA
 
 
         Catch ex As Exception
-
+            WriteTab(sw)
+            WriteRow(sw, "Произошла ошибка при выполнении хранимой процедуры добавления информации о заграничном счёте Клиента." & ex.Message & " Загрузка Счёта прервана.")
+            Return -1
         Finally
             gConString.Close()
         End Try
@@ -177,7 +181,9 @@ Partial Module IMPORT_EXPORT_DATA
 
 
         Catch ex As Exception
-
+            WriteTab(sw)
+            WriteRow(sw, "Произошла ошибка при выполнении хранимой процедуры обновления информации о заграничном счёте Клиента." & ex.Message & " Загрузка Счёта прервана.")
+            Return -1
         Finally
             gConString.Close()
         End Try
@@ -246,7 +252,9 @@ Partial Module IMPORT_EXPORT_DATA
             Return CInt(sqlComm.Parameters("@THIRD_PARTY_ID").Value)
 
         Catch ex As Exception
-
+            WriteTab(sw)
+            WriteRow(sw, "Ошибка при добавлении информации о третьем лице. " & ex.Message & " Загрузка прервана.")
+            Return -1
         Finally
             gConString.Close()
         End Try
@@ -299,10 +307,13 @@ Partial Module IMPORT_EXPORT_DATA
             b = True
         Else
             Try
-                ' CInt parses in the current culture and rounds fractional text, so "12.7" also
-                ' passes. Text outside the Int32 range throws and returns False.
+                ' CInt parses in the current culture and rounds fractional text, so the text is
+                ' also read as Decimal and must equal the rounded value. Text outside the Int32
+                ' range throws and returns False.
                 Dim iValue As Integer = CInt(pStr)
-                b = True
+                If CDec(pStr) = iValue Then
+                    b = True
+                End If
             Catch ex
             End Try
         End If
@@ -367,9 +378,9 @@ Partial Module IMPORT_EXPORT_DATA
                 Else
                     StrDate = pStr.Substring(8, 2) & "." & pStr.Substring(5, 2) & "." & pStr.Substring(0, 4)
                     If Type = "smalldatetime" Then
-                        ' These limits follow the smalldatetime range of SQL Server, 1900-01-01 to
-                        ' 2079-06-06. FormatDateForEqual puts both sides into a form that can be
-                        ' compared.
+                        ' These limits follow the smalldatetime range of SQL Server; the last day
+                        ' accepted is 05.06.2079, as the load report's message says. FormatDateForEqual
+                        ' puts both sides into a form that can be compared.
                         If Common.FormatDateForEqual(StrDate) >= Common.FormatDateForEqual("06.06.2079") Then
                             b = False
                             Exit Function
@@ -380,7 +391,7 @@ Partial Module IMPORT_EXPORT_DATA
                         End If
                     End If
                     If Type = "datetime" Then
-                        If Common.FormatDateForEqual(StrDate) >= Common.FormatDateForEqual("31.12.9999") Then
+                        If Common.FormatDateForEqual(StrDate) > Common.FormatDateForEqual("31.12.9999") Then
                             b = False
                             Exit Function
                         End If

@@ -247,7 +247,7 @@ Public Class Jobs16_LoadPrintTests
 
     ' 16.17 Loading from an АСВКБ XML file: of two client records the one with its name is loaded and marked added (0);
     ' the one without the required name tag is refused, marked faulty (2) and named in the protocol; the loading
-    ' settings are read without an error.
+    ' settings are read without an error; one with a fractional number in a whole-number field is refused too.
     <Fact>
     Public Sub XmlLoad_LoadsTheCompleteClientAndRefusesTheOneWithoutName()
         Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "xmlload_" & Guid.NewGuid().ToString("N"))
@@ -259,6 +259,8 @@ Public Class Jobs16_LoadPrintTests
             "<RECORDS ver_app=""ASVKB"" ver=""2.0"">" &
             "<RESIDENTS><RESIDENTS__NAMER>" & name & "</RESIDENTS__NAMER><RESIDENTS__INN>7701000017</RESIDENTS__INN></RESIDENTS>" &
             "<RESIDENTS><RESIDENTS__INN>7701000117</RESIDENTS__INN></RESIDENTS>" &
+            "<RESIDENTS><RESIDENTS__NAMER>ООО Дробь</RESIDENTS__NAMER><RESIDENTS__INN>7701000217</RESIDENTS__INN><RESIDENTS__VID_ID>1" &
+            Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator & "5</RESIDENTS__VID_ID></RESIDENTS>" &
             "</RECORDS>")
         Dim main = MainWindow()
         Try
@@ -277,9 +279,10 @@ Public Class Jobs16_LoadPrintTests
             End Using
             Assert.Equal(name, CStr(Assert.Single(Rows(db.ConnectionString(), "RESIDENTS_SELECT", "@INN", "7701000017").Rows)("NAMER")))
             Assert.Empty(Rows(db.ConnectionString(), "RESIDENTS_SELECT", "@INN", "7701000117").Rows)
+            Assert.Empty(Rows(db.ConnectionString(), "RESIDENTS_SELECT", "@INN", "7701000217").Rows)
             Dim marked As New Xml.XmlDocument()
             marked.Load(xml)
-            Assert.Equal({"0", "2"}, marked.SelectNodes("RECORDS/RESIDENTS/SYSTEM__PR_ADD_ITEM").Cast(Of Xml.XmlNode).Select(Function(n) n.InnerText).ToArray())
+            Assert.Equal({"0", "2", "2"}, marked.SelectNodes("RECORDS/RESIDENTS/SYSTEM__PR_ADD_ITEM").Cast(Of Xml.XmlNode).Select(Function(n) n.InnerText).ToArray())
             Dim protocol = IO.File.ReadAllText(IO.Directory.GetFiles(folder, "*_Load_xml_ASVKB.txt").Single(), Text.Encoding.Default)
             Assert.Contains("отсутствует обязательный для заполнения тег <RESIDENTS__NAMER> (документ п/п № 2", protocol)
         Finally
