@@ -405,6 +405,7 @@ Partial Public Class FrmImportCSV
         NumItogFile = FreeFile()
         FileOpen(NumItogFile, WorkPath + ItogFile, OpenMode.Output)
 
+        Try
         For Each FileName In OFD.FileNames
 
             If Not (checkFile(FileName)) Then
@@ -445,6 +446,13 @@ Partial Public Class FrmImportCSV
             End If
 
         Next
+        Catch
+            ' A file that cannot be read must not leave the protocol and reject files open, or
+            ' the next run cannot open them again.
+            FileClose(NumFileProtokol)
+            FileClose(NumItogFile)
+            Throw
+        End Try
 
         ' Both files are closed before FileCopy so the copies hold everything written.
         FileClose(NumFileProtokol)
