@@ -97,7 +97,7 @@ Partial Public Class Frm664_PTK_PCD
             Else
                 sFilter = "(Isnull(REGNB,'Null Column') <> 'Null Column') AND "
             End If
-            sFilter = sFilter & String.Format("(BANK_ID in ({0}))", String.Join(",", BCCAS.Current.User.Banks))
+            sFilter = sFilter & If(BCCAS.Current.User.Banks.Any(), String.Format("(BANK_ID in ({0}))", String.Join(",", BCCAS.Current.User.Banks)), "(1 = 0)")
             dv.RowFilter = sFilter
 
             grdBANKS.TableStyles.Clear()
