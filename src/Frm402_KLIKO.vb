@@ -39,7 +39,7 @@ Partial Public Class Frm402_KLIKO
             dvBANKS = dsBANKS.Tables(0).DefaultView
             ' Only the banks in the current user's list are shown and counted. The filter is a
             ' DataView RowFilter, so the DataSet still holds every row.
-            dvBANKS.RowFilter = String.Format("BANK_ID in ({0})", String.Join(",", BCCAS.Current.User.Banks))
+            dvBANKS.RowFilter = If(BCCAS.Current.User.Banks.Any(), String.Format("BANK_ID in ({0})", String.Join(",", BCCAS.Current.User.Banks)), "1 = 0")
             grdBANKS.TableStyles.Clear()
 
             grdBANKS.DataSource = dvBANKS
