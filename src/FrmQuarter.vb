@@ -46,7 +46,7 @@ Public Class FrmQuarter
             ' view.
             Dim filterBanks = "(Isnull(BIK,'Null Column') <> 'Null Column') AND "
             ' Keeps only the banks listed for the current user, joined into an IN list of IDs.
-            filterBanks &= $"(BANK_ID in ({String.Join(",", BCCAS.Current.User.Banks)}))"
+            filterBanks &= If(BCCAS.Current.User.Banks.Any(), $"(BANK_ID in ({String.Join(",", BCCAS.Current.User.Banks)}))", "(1 = 0)")
 
             dv.RowFilter = filterBanks
 
