@@ -166,7 +166,7 @@ Public Class Frm402_PTK_PCD
             End If
 
             ' Rows are limited to the banks in the current user's list.
-            sFilter = sFilter & String.Format("(BANK_ID in ({0}))", String.Join(",", BCCAS.Current.User.Banks))
+            sFilter = sFilter & If(BCCAS.Current.User.Banks.Any(), String.Format("(BANK_ID in ({0}))", String.Join(",", BCCAS.Current.User.Banks)), "(1 = 0)")
             dv.RowFilter = sFilter
 
             grdBANKS.TableStyles.Clear()
