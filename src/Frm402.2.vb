@@ -93,7 +93,7 @@ Partial Public Class Frm402
             dvGrd = dsGrd.Tables(0).DefaultView
 
             ' Only banks of the current user are shown, e.g. "(BANK_ID in (1,5))".
-            sSelect = $"(BANK_ID in ({String.Join(",", Current.User.Banks)}))"
+            sSelect = If(Current.User.Banks.Any(), $"(BANK_ID in ({String.Join(",", Current.User.Banks)}))", "(1 = 0)")
 
             dvGrd.RowFilter = sSelect
 
