@@ -775,7 +775,7 @@ Public Class FrmChangeTypeSaveGraficFiles
                 Try
                     Dim strFileName() As String
                     Dim strFullNameFileOut As String = ""
-                    Dim objDownloadFile As New WebClient
+                    Using objDownloadFile As New WebClient
                     objDownloadFile.Credentials = CredentialCache.DefaultCredentials
                     Dim uriFile As New Uri(sPath)
 
@@ -788,7 +788,7 @@ Public Class FrmChangeTypeSaveGraficFiles
                     If System.IO.File.Exists(strFullNameFileOut) Then System.IO.File.Delete(strFullNameFileOut)
 
                     objDownloadFile.DownloadFile(New Uri(sPath), strFullNameFileOut)
-                    objDownloadFile.Dispose()
+                    End Using
 
 
                 Catch ex As Exception
