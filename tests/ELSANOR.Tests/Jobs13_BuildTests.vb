@@ -42,7 +42,7 @@ Public Class Jobs13_BuildTests
 
     ' 13.17 6406-У → ВБК (контракты), строка 13: the UK with payments in the period chosen (8-14 October 2025) is
     ' listed (VBK_LIST_TO_CB_S8A) and gets its VBK, both payments in section II, written under the 6406-У name, found valid in the protocol, logged as sent and packed with its comment file into the
-    ' day's archive in the chosen folder; its PD (kept in III.I) stands in section III. (The credit agreements' item takes the same path.)
+    ' day's archive in the chosen folder; its PD (kept in III.I) stands in section III; its violation note (IV.I) is written escaped. (The credit agreements' item takes the same path.)
     <Fact>
     Public Sub VbkLine13_WritesTheSelectedUksVbkAndLogsIt()
         Dim nPs As String = Nothing, psID As Integer
@@ -53,6 +53,8 @@ Public Class Jobs13_BuildTests
                "@DIRECTION", "1", "@KODOP", "10100", "@VALP", "840", "@SUMP", 1300D, "@VALK", "840", "@SUMK", 1300D, "@KODS", "276", "@PRIZ_138", "2")
         Insert(db.ConnectionString(), "SPR_CONFIRM_INSERT", "@PD_ID", "@RESIDENT_ID", client, "@PS_ID", psID, "@NPP", 1, "@KODD", "02_3", "@D_PRED", New Date(2025, 10, 10),
                "@D_DOC", New Date(2025, 10, 10), "@N_GTD", "10130010/101025/0000013", "@SUMP", 2500D, "@VALP", "840", "@VALK", "840", "@SUMK", 2500D, "@PRIZ_138", "2", "@PRIZ_POST", "1", "@KODS", "276")
+        Rows(db.ConnectionString(), "VIOLATIONS_VBK_IV_I_INSERT", "@RESIDENT_ID", client, "@PS_ID", psID, "@DATE_VIOLATION", New Date(2025, 10, 9),
+             "@KOD_VAL", "840", "@SUM_VIOLATION", 100D, "@PRIM", "Term & sum")
         Dim folder = NewFolder(), protocols = NewFolder()
         Dim period As Object() = Nothing
         Dim main = MainWindow()
@@ -83,45 +85,12 @@ Public Class Jobs13_BuildTests
         Assert.Contains("<D101>Partner GmbH</D101>", xml)
         Assert.Matches("<Table6 [^>]*nRec=""2"">\s*<Rec RecID=""1""[\s\S]*<D202>09/10/2025</D202>[\s\S]*<D202>10/10/2025</D202>[\s\S]*</Table6>", xml)
         Assert.Matches("<Table7 [^>]*nRec=""1"">\s*<Rec [^>]*>\s*<D301>1</D301>\s*<D302>10130010/101025/0000013</D302>", xml)
+        Assert.Contains("<D499>Term &amp; sum</D499>", xml)
         Assert.True(File.Exists(Path.Combine(copied, "re_VBK10000000_" & Format(Common.gBaseDate, "yyMMdd") & ".txt")))
         Dim protocol = File.ReadAllText(Path.Combine(protocols, "VBK" & Format(Common.gBaseDate, "yyyyMMdd") & ".txt"), Text.Encoding.Default)
         Assert.Contains(nPs & "   " & name & "  Соответствует", protocol)
         Dim logged = Rows(db.ConnectionString(), "SEND_LOG_VBK_4212U_SELECT").Rows.Cast(Of DataRow).Single(Function(r) CInt(r("PS_ID")) = psID)
         Assert.Equal({2, 0, period(0), period(1), period(2)}, {CInt(logged("REPORT_TYPE")), CInt(logged("VBK_TYPE")), CInt(logged("YEAR")), CInt(logged("MONTH")), CInt(logged("DEKADE"))})
-    End Sub
-
-    ' 13.17 (8-14 September 2024, a period no other case reports): a violation note (section IV.I) holding an ampersand is
-    ' written escaped.
-    <Fact>
-    Public Sub VbkLine13_WritesAViolationNoteEscaped()
-        Dim nPs As String = Nothing, psID As Integer
-        Dim client = ClientWithUk(nPs, psID)
-        Insert(db.ConnectionString(), "OPLATA_INSERT", "@OPL_ID", "@RESIDENT_ID", client, "@PS_ID", psID, "@NPP", 1, "@D_REFER", New Date(2024, 9, 9),
-               "@DIRECTION", "1", "@KODOP", "10100", "@VALP", "840", "@SUMP", 2500D, "@VALK", "840", "@SUMK", 2500D, "@KODS", "276", "@PRIZ_138", "2")
-        Rows(db.ConnectionString(), "VIOLATIONS_VBK_IV_I_INSERT", "@RESIDENT_ID", client, "@PS_ID", psID, "@DATE_VIOLATION", New Date(2024, 9, 9),
-               "@KOD_VAL", "840", "@SUM_VIOLATION", 100D, "@PRIM", "Term & sum")
-        Dim folder = NewFolder(), protocols = NewFolder()
-        Dim main = MainWindow()
-        Dim kept = Common.gPathProtokol
-        Common.gPathProtokol = protocols
-        Try
-            Using answers = New ModalAnswers().Answer(Of FrmSendCB_s10a)(
-                Sub(f)
-                    f.cmbYear.SelectedItem = "2024"
-                    f.cmbMonth.SelectedIndex = 8
-                    f.cmbPeriod.SelectedIndex = 1
-                    f.tbFilePath.Text = folder
-                    f.btnReport.PerformClick()
-                End Sub)
-                Run(main, "mnuVBKContract_s10a_Click")
-            End Using
-        Finally
-            CloseMainWindow()
-            Common.gPathProtokol = kept
-        End Try
-        Dim name = "VBK" & nPs.Substring(0, 8) & "_1000_0000_1_1_1000_0000.xml"
-        Dim xml = File.ReadAllText(Path.Combine(ArjExtracted(Path.Combine(folder, "VBK10000000_" & Format(Common.gBaseDate, "yyMMdd") & ".arj")), name))
-        Assert.Contains("<D499>Term &amp; sum</D499>", xml)
     End Sub
 
     ' 13.18 6406-У → ВБК (контракты), строка 141: the UK closed on its card in the interval chosen is listed; its VBK is
