@@ -2188,11 +2188,11 @@ Public Class SqlStore
         Next
     End Sub
 
-    ''' <summary>The list and check reports of issue 35 (CheckReport).</summary>
+    ''' <summary>The list and check reports (CheckReport).</summary>
     Private Shared ReadOnly CheckReports As String() = {"OTCHET_OPLATA_ADVANCE", "PS_CHECK_F2_R62_G3_DATE", "SPR_CONFIRM_CHECK_SUMK_2", "OTCHET_VIOLATIONS", "STAT_OVK",
         "PS_LIST_SALDO", "PS_LIST_ZADOL", "DOGOVOR_LIST_SALDO", "DOGOVOR_LIST_ZADOL", "DOGOVOR_SELECT_TO_UK", "PS_RPT_PS_OPEN", "PS_RPT_PS_WORK", "PS_RPT_PS_TO_CLOSE"}
 
-    ''' <summary>The list and check reports of issue 35, from the rows kept (ReportRows: the report's filters), each row with the
+    ''' <summary>The list and check reports, from the rows kept (ReportRows: the report's filters), each row with the
     ''' columns of its procedures.tsv line as the selecting procedures answer them (stored, else joined).
     ''' OTCHET_OPLATA_ADVANCE (11.21): the payments of the advance operation codes checked (@KODOP_&lt;code&gt;) with an advance
     ''' date D_AVANS («Контрольная дата» @KONTR_SROK_S..@KONTR_SROK_PO) not yet covered by PD or refunds (SUMK_OSTATOK above 0);
@@ -2849,8 +2849,8 @@ Public Class SqlStore
         Return Function(r) narrow(r) AndAlso TypeOf Cell(r, "D_AUTHORISE") Is DBNull
     End Function
 
-    ''' <summary>The other filters the register lists and their filter windows pass that are no columns of the rows (issue 16,
-    ''' 1.25), applied to the stored rows and taken out of passed: @BLOCK_STATUS 1 the blocked authorised persons (BLOCK set),
+    ''' <summary>The other filters the register lists and their filter windows pass that are no columns of the rows (1.25),
+    ''' applied to the stored rows and taken out of passed: @BLOCK_STATUS 1 the blocked authorised persons (BLOCK set),
     ''' 0 the others; @FLAG_DOGOVOR, @FLAG_UK, @FLAG_SPD, @FLAG_KOR 1 the rows with a contract, a UK (a contract: a UK
     ''' registered on it), a certificate, a correction, 0 those without; @FLAG_OTHER_DOCUMENT the payments identified on
     ''' another document (N_KONTR, D_KONTR); @FLAG_DIRECTION 1 the credits (directions 1, 7, 8), -1 the debits (2, 9, 0);
@@ -3533,7 +3533,7 @@ Public Class SqlStore
         Return res
     End Function
 
-    ' ---------------------------------------------------------------- lists of the exchange jobs (issue 26)
+    ' ---------------------------------------------------------------- lists of the exchange jobs
 
     ''' <summary>A column's value as a day (Nothing: NULL or no date).</summary>
     Private Shared Function DayOf(v As Object) As Date?

@@ -1,4 +1,4 @@
-' Issue 16, 1.25: the filters of the register lists (their «Фильтр» menus and filter windows) that the database applies
+' 1.25: the filters of the register lists (their «Фильтр» menus and filter windows) that the database applies
 ' and that are no columns of the rows, chosen in the program's own windows; each list narrows to the rows the filter names.
 
 <Collection("Database")>

@@ -1,4 +1,4 @@
-' The forms of issue #7 whose code waits for the program's common modules (Common, VK) to compile: brought into
+' The forms whose code waits for the program's common modules (Common, VK) to compile: brought into
 ' the test build together with them (see the test project's list).
 Imports System.Data.SqlClient
 Imports System.IO

@@ -1,4 +1,4 @@
-' The forms written for issue #7, opened from their callers' code paths as the program opens them (shown
+' The program's missing forms, written from their callers, opened from their callers' code paths as the program opens them (shown
 ' without blocking and driven through their buttons), against the database stand-in.
 Imports System.Data.SqlClient
 Imports System.IO

@@ -1,4 +1,4 @@
-' Issue 17 item 2.1: under Mono a modal window (MsgBox, Message.*, ShowDialog) sets Enabled = False on the other open
+' Under Mono a modal window (MsgBox, Message.*, ShowDialog) sets Enabled = False on the other open
 ' forms and True again when it closes; the forms' _EnabledChanged handlers must leave their fields as the user left
 ' them (VK.EnabledChangedByForm). Each job runs from its menu item; the user types, gets the program's message, and
 ' goes on.
