@@ -1,7 +1,7 @@
-' Session 8 (issue 34): the document search by a client group, through the search window the menu opens.
+' 1.3: the document search by a client group, through the search window the menu opens.
 
 <Collection("Database")>
-Public Class Jobs_S8_SearchJournalsTests
+Public Class Jobs01_SearchJournalsTests
     Private ReadOnly db As DatabaseFixture
 
     Public Sub New(db As DatabaseFixture)

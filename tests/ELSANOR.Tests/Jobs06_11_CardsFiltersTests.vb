@@ -1,8 +1,8 @@
-' Session 8: the next line of the 138-И and 117-И operation cards, the credit UK card's PD, and the filters of the
-' reports' lists (issue 36, 8.3; issue 34, 6.6, 11.4, 11.16, 11.19).
+' The next line of the 138-И and 117-И operation cards, the credit UK card's PD, and the filters of the
+' reports' lists (8.3, 6.6, 11.4, 11.16, 11.19).
 
 <Collection("Database")>
-Public Class Jobs_S8_CardsFiltersTests
+Public Class Jobs06_11_CardsFiltersTests
     Private ReadOnly db As DatabaseFixture
 
     Public Sub New(db As DatabaseFixture)

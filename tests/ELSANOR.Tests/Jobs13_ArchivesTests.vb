@@ -1,9 +1,9 @@
-' Group 13 of notes/jobs.md (issue 34): the archive journals of 788-П, through the main window's menu handlers and the
+' Group 13 of notes/jobs.md: the archive journals of 788-П, through the main window's menu handlers and the
 ' forms they open.
 Imports System.IO
 
 <Collection("Database")>
-Public Class Jobs_S8_ArchivesTests
+Public Class Jobs13_ArchivesTests
     Private ReadOnly db As DatabaseFixture
 
     Public Sub New(db As DatabaseFixture)
