@@ -1,4 +1,0 @@
-Partial Class Frm665_2018
-    Inherits System.Windows.Forms.Form
-
-End Class

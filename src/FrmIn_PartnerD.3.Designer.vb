@@ -1,4 +1,0 @@
-Partial Class FrmIn_PartnerD
-    Inherits System.Windows.Forms.Form
-
-End Class

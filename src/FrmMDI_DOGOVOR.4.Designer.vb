@@ -1,4 +1,0 @@
-Partial Class FrmMDI_DOGOVOR
-    Inherits System.Windows.Forms.Form
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class FrmMainNew
-    Inherits System.Windows.Forms.Form
-
-End Class

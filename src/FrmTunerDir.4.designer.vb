@@ -1,4 +1,0 @@
-Partial Class FrmTunerDir
-    Inherits System.Windows.Forms.Form
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class FrmUK_Contract
-    Inherits System.Windows.Forms.Form
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class FrmUVED_RUB
-    Inherits System.Windows.Forms.Form
-
-End Class

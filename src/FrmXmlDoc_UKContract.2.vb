@@ -1,4 +1,0 @@
-Partial Public Class FrmXmlDoc_UKContract
-    Inherits System.Windows.Forms.Form
-
-End Class
