@@ -1,5 +1,5 @@
 ' Stands in for the platform's companion programs that the main window starts from its «Приложения»
-' menu and toolbar (FrmMainNew.3.vb OpenVKApp): VK.exe, VK_138.exe, NSI.exe, Query.exe and
+' menu and toolbar (FrmMainNew.AppsInformerSettingsMenus.vb OpenVKApp): VK.exe, VK_138.exe, NSI.exe, Query.exe and
 ' JOBS_ADMIN.exe, each a copy of this one program beside ELSANOR.exe. It starts and shows which program
 ' it stands for (the name it was started under) and the command line it was given (the signed-in user's
 ' arguments), and ends when its window is closed, or when the program that started it has ended, so none

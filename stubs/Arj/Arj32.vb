@@ -1,5 +1,5 @@
-' Stands in for ARJ32.EXE, the Windows ARJ archiver the program expects in its own folder (VK.34.vb
-' AddFileToArjArchive/AddFolderToArjArchive, VK.39.vb GetArchiveFileNames/ArchiveFileConversion,
+' Stands in for ARJ32.EXE, the Windows ARJ archiver the program expects in its own folder (VK.FilesArchivesAndTuner.vb
+' AddFileToArjArchive/AddFolderToArjArchive, VK.ArchivesPathsAndClipboard.vb GetArchiveFileNames/ArchiveFileConversion,
 ' FrmViewSendCB_PS.vb's Shell). It hands its command line on to Debian's arj (/usr/bin/arj), which
 ' makes and reads the same archives. The program's Windows paths are made Unix ones: backslashes
 ' become slashes and each part of a path is found without regard to case, as Windows finds it; a

@@ -1,5 +1,5 @@
 ' Stands in for the Excel interop assembly Microsoft.Office.Interop.Excel: only the enumerations and
-' constants that src names (FrmSF_LOAD_REPORT.4.vb, FrmPS_SALDO.4.vb), with Excel's values.
+' constants that src names (FrmSF_LOAD_REPORT.ExcelExport.vb, FrmPS_SALDO.ExcelExport.vb), with Excel's values.
 Namespace Microsoft.Office.Interop.Excel
 
     Public Enum XlHAlign

@@ -317,7 +317,7 @@ Public Class SqlStore
                                                                (Normal(Cell(x, number)) = Normal(passed(number)) OrElse annulled IsNot Nothing AndAlso Normal(Cell(x, number)) = annulled)), Nothing)
             If formPd IsNot Nothing Then passed("PD_ID") = formPd("PD_ID") : verb = "UPDATE"
             ' The PD holds the form's number, its date (the number's middle part), kind 22_4 (ИМ, goods brought in) or 22_3, the
-            ' kinds the PD card leaves to this automatic load (FrmPDD.7.vb:1027-1031; a DT: 01_4 or 01_3), currency (G07_KOD; a DT's G221, by its letter code) and value (G07_STOIM; G222), under its UK's
+            ' kinds the PD card leaves to this automatic load (FrmPDD.Validation.vb:1027-1031; a DT: 01_4 or 01_3), currency (G07_KOD; a DT's G221, by its letter code) and value (G07_STOIM; G222), under its UK's
             ' instruction (PRIZ_138 as the PD card counts it; none: 0), in its UK's contract currency (VALK), and where that is
             ' the form's, of the form's value (SUMK; else none: the contract's sum is not the PD's).
             If fromFts Then
@@ -3128,7 +3128,7 @@ Public Class SqlStore
     End Function
 
     ''' <summary>The kind of contract (one digit) of a contract's row, or of a payment's or PD's contract or UK (the UK's
-    ''' contract, else the kind digit of its number, VK.4.vb:86); "" when it has none.</summary>
+    ''' contract, else the kind digit of its number, VK.ReferenceListReads.vb:86); "" when it has none.</summary>
     Private Function KindOf(r As Dictionary(Of String, Object)) As String
         Dim kind = Value(r, "VID_KONTR")
         If TypeOf kind Is DBNull AndAlso Not TypeOf Cell(r, "DOG_ID") Is DBNull Then kind = Lookup("DOGOVOR", "DOG_ID", Cell(r, "DOG_ID"), "VID_KONTR")
@@ -3228,12 +3228,12 @@ Public Class SqlStore
                 If r.ContainsKey("TYPE_SCHET_ID") Then Return Lookup("TYPES_SCHETS", "TYPE_SCHET_ID", Cell(r, "TYPE_SCHET_ID"), "NAME_TYPE")
                 Return Lookup(If(r.ContainsKey("PARTNER_ID"), "TYPES_IN_PART", "TYPES_RESIDENTS"), "TYPE", Cell(r, "TYPE"), "NAME_TYPE")
             Case "NAME_PR_REZ"
-                ' The names the client card gives the codes (FrmRESIDENT.2.vb).
+                ' The names the client card gives the codes (FrmRESIDENT.ConstructorDeleteKeys.vb).
                 Return If(Normal(Cell(r, "PR_REZ")) = "R", "Резидент", If(Normal(Cell(r, "PR_REZ")) = "N", CObj("Нерезидент"), DBNull.Value))
             Case "PRIZ_138_TEXT", "ACT", "PS_TYPE"
                 ' The instruction a document's card identifies it by (PRIZ_138), named as the cards' list names it
                 ' (VK.FillInstructionIdentification): 2 «181-И», 1 «138-И», 0 «117-И» (a PD's: «258-П»); a UK's act (ACT) so
-                ' too, its kind of document (PS_TYPE) as the UK list names it (FrmMDI_UK.3.vb:437): 2 «УК», else «ПС».
+                ' too, its kind of document (PS_TYPE) as the UK list names it (FrmMDI_UK.EditLockViewAuthorise.vb:437): 2 «УК», else «ПС».
                 Dim form = Normal(Cell(r, "PRIZ_138"))
                 If {"0", "1", "2"}.Contains(form) AndAlso column.ToUpperInvariant() = "PS_TYPE" Then Return If(form = "2", "УК", "ПС")
                 If {"0", "1", "2"}.Contains(form) Then Return {If(r.ContainsKey("PD_ID"), "258-П", "117-И"), "138-И", "181-И"}(CInt(form))

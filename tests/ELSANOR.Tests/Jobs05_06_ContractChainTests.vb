@@ -117,7 +117,7 @@ Public Class Jobs05_06_ContractChainTests
                 Sub(card) Jobs06_UkMoreTests.OnCard(card, Sub() contractShown = Jobs06_UkMoreTests.Field(card, "tbN_KONTR").Text & " " & Decimal.Parse(Jobs06_UkMoreTests.Field(card, "tbSUMK").Text)))
             Assert.Equal("К-100 " & 1300D.ToString("0.00"), contractShown)
 
-            ' The contract card lists the UK with the columns of its contract's version (FrmDOGOVOR_Contract.7.vb:61-69).
+            ' The contract card lists the UK with the columns of its contract's version (FrmDOGOVOR_Contract.ReadPSAndKeyHandlers.vb:61-69).
             frm = jobs.Open(Of FrmMDI_DOGOVOR)(MDI.MDIForm.Dogovor)
             Dim ukColumns As String() = Nothing
             Using answers = New ModalAnswers().Answer(Of FrmDOGOVOR_Contract)(

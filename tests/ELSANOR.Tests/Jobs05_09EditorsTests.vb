@@ -519,7 +519,7 @@ Public Class Jobs05_09EditorsTests
         End Using
     End Sub
 
-    ' The list of violated norms, as the UK card opens it when the check flags norms (FrmUK_Contract.10.vb:279): the
+    ' The list of violated norms, as the UK card opens it when the check flags norms (FrmUK_Contract.ViolationChecks.vb:279): the
     ' flagged points come up enabled and ticked (chk*_EnabledChanged), the others stay off; «Включить» writes the
     ' ticks back to the card's flags and answers OK, and refuses when nothing is ticked.
     <Fact>
@@ -742,7 +742,7 @@ Public Class Jobs05_09EditorsTests
     End Sub
 
     <Fact>
-    Public Sub OperationCodeTuner_FromTheOperationCard_SavesTheCodesOfferedUnderContracts() ' FrmTunerVIDOP (FrmSPR_VAL_OPRD.5.vb:417)
+    Public Sub OperationCodeTuner_FromTheOperationCard_SavesTheCodesOfferedUnderContracts() ' FrmTunerVIDOP (FrmSPR_VAL_OPRD.FieldEventHandlers.vb:417)
         Using jobs As New DocumentJobs(db)
             Dim nPS = NumberOf(jobs, Registered(jobs))
             Dim frm = jobs.Open(Of FrmMDI_VO)(MDI.MDIForm.VO)

@@ -55,7 +55,7 @@ Public Class Jobs06_11_CardsFiltersTests
                 frm.Add("0")
                 Dim shown = String.Join(" | ", answers.Texts)
                 Assert.True(answers.Texts.Count = 4 AndAlso answers.Texts(0).Contains("Справка добавлена.") AndAlso answers.Texts(1).Contains("Валютная операция добавлена.") AndAlso
-                            answers.Texts(2).Contains("Справка добавлена.") AndAlso answers.Texts(3).Contains("Справка добавлена."), shown) ' the 117-И card says so for every line (FrmSPR_VAL_OPRD.3.vb:110)
+                            answers.Texts(2).Contains("Справка добавлена.") AndAlso answers.Texts(3).Contains("Справка добавлена."), shown) ' the 117-И card says so for every line (FrmSPR_VAL_OPRD.AddSave.vb:110)
             End Using
             Dim rows = jobs.Rows("SPR_VAL_OPR_SELECT_VO", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).OrderBy(Function(r) CInt(r("VO_ID")))
             Assert.Equal({"1 10100 40 ", "1 10100 41 ", "0 10100 50 " & nPs, "0 10100 51 " & nPs},

@@ -138,7 +138,7 @@ Public Class Jobs06_UkMoreTests
         Using jobs As New DocumentJobs(db)
             Dim a = OldFormPassport(jobs)
             ' Its transfer tab as a passport of 138-И keeps it: the own bank's row (PR_PS "*", as the 138-И card writes it,
-            ' FrmPS_Contract_138I.3.vb:164) in place of the 181-И registration record, not closed.
+            ' FrmPS_Contract_138I.LoadFillFields.vb:164) in place of the 181-И registration record, not closed.
             For Each r As DataRow In jobs.Rows("PS_PEREVOD_SELECT", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a).Rows
                 jobs.Rows("PS_PEREVOD_DELETE", "@RESIDENT_ID", jobs.ResidentID, "@PS_ID", a, "@PEREVOD_ID", r("PEREVOD_ID"))
             Next
@@ -310,7 +310,7 @@ Public Class Jobs06_UkMoreTests
         Using jobs As New DocumentJobs(db)
             jobs.Rows("RESIDENTS_UPDATE", "@RESIDENT_ID", jobs.ResidentID, "@TYPE", "U", "@DGR", New Date(2010, 1, 15))
             Dim dog = jobs.AddContract("К-1")
-            ' No window makes a 117-И passport (the UK list only opens one, FrmMDI_UK.3.vb:129; undoing a conversion gives 138-И): the database keeps it from earlier versions.
+            ' No window makes a 117-И passport (the UK list only opens one, FrmMDI_UK.EditLockViewAuthorise.vb:129; undoing a conversion gives 138-И): the database keeps it from earlier versions.
             Dim a = jobs.Insert("UK_INSERT", "@PS_ID", "@RESIDENT_ID", jobs.ResidentID, "@N_PS", "06120001/1000/0000/1/0", "@D_PS", New Date(2006, 12, 1), "@DOG_ID", dog, "@DOG_NPP", 1,
                                 "@PRIZ_138", "", "@NAMEB_OFORM", "АО «Банк»", "@NAMER", "ООО «Документы»", "@OGRN", "1027700000001", "@INN", "7700000001", "@KPP", "770001001", "@DGR", New Date(2010, 1, 15))
             Dim frm = jobs.Open(Of FrmMDI_UK)(MDI.MDIForm.UK)

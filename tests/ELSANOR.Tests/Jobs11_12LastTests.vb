@@ -121,7 +121,7 @@ Public Class Jobs11_12LastTests
         Dim newFolder = Function(prefix As String) Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), prefix & Guid.NewGuid().ToString("N"))).FullName
         Dim kaDir = newFolder("ka172_"), arjDir = newFolder("arj172_"), protocols = newFolder("prot_")
         ' The client as its card (FrmRESIDENT) saves it, its two UK as the UK card (FrmUK_Contract) saves them with their
-        ' 172-У requests (FrmUK_Contract.12.vb:20), and their signed messages in the folder, named as 14.15 names them.
+        ' 172-У requests (FrmUK_Contract.U172Requests.vb:20), and their signed messages in the folder, named as 14.15 names them.
         Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@TELEX", "", "@TYPE", "U", "@PR_REZ", "R", "@NAMER", "ООО «ГАС»",
                             "@NAMER_S", "", "@INN", "", "@KSTR", "643", "@UID", BCCAS.Current.User.UID)
         Dim names As New List(Of String)

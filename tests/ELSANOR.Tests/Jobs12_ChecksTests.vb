@@ -14,7 +14,7 @@ Public Class Jobs12_ChecksTests
     <Fact>
     Public Sub Warning173_ListsTheClientsWithoutTypeOrResidence()
         Dim tag = Guid.NewGuid().ToString("N").Substring(0, 8)
-        ' The client card sends "" for a residence not chosen (FrmRESIDENT.3.vb).
+        ' The client card sends "" for a residence not chosen (FrmRESIDENT.FormLoadMakeup.vb).
         Dim incomplete = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@TELEX", "", "@TYPE", "U", "@PR_REZ", "", "@NAMER", "ООО Check-" & tag,
                                 "@NAMER_S", "", "@INN", "", "@KSTR", "643", "@UID", BCCAS.Current.User.UID)
         SavedClient(db.ConnectionString(), "ООО Full-" & tag)

@@ -1,6 +1,6 @@
 ' Group 12 of notes/jobs.md: the letters and notices (12.10-12.22), behind the licence option UVED_RUB_VAL. The option
 ' stays closed (Jobs12_ToDoTests: each item warns); these tests begin behind it, in the window the menu handler opens
-' after its check (FrmMainNew.4.vb), with two clients and their records typed as their editors send them.
+' after its check (FrmMainNew.ReportsNoticesExportMenus.vb), with two clients and their records typed as their editors send them.
 Imports System.IO
 Imports DocumentFormat.OpenXml.Packaging
 

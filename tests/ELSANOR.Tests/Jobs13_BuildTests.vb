@@ -505,7 +505,7 @@ Public Class Jobs13_BuildTests
                                "@RESIDENT_ID", client, "@PS_ID", psID, "@DATE_VIOLATION", New Date(2025, 6, 5),
                                "@KOD_VAL", "840", "@SUM_VIOLATION", 1000D, "@VIOLATION_TYPE", norm,
                                "@PR_USER_ADD", "Рекомендовано системой", "@PS_IV_I_ID", 1, "@VIOLATION_NPP", 1)
-        ' The one entered by hand, as the violation card saves it (Frm4498U_ADD.4.vb:73): the client's, of a 181-И norm, no UK.
+        ' The one entered by hand, as the violation card saves it (Frm4498U_ADD.AddViolation.vb:73): the client's, of a 181-И norm, no UK.
         Dim handNorm = Insert(db.ConnectionString(), "TYPES_VIOLATIONS_INSERT", "@VIOLATION_TYPE", "@N_ACCEPT_AKT", "181-И",
                               "@D_ACCEPT_AKT", New Date(2017, 8, 16), "@N_PUNKT", "5.7", "@NAME_REGULATORY_ACT", "Инструкция 181-И")
         Dim byHand = Insert(db.ConnectionString(), "VIOLATIONS_INSERT", "@VIOLATION_ID", "@UID", 1, "@YEAR", "2025", "@MONTH", "06", "@DECADE", 1,
@@ -680,7 +680,7 @@ Public Class Jobs13_BuildTests
         Dim messages = NewFolder(), archives = NewFolder(), protocols = NewFolder()
         Dim nPs As String = Nothing, psID As Integer
         Dim client = ClientWithUk(nPs, psID)
-        ' The violation of the last decade of August 2025 as the violation card saves it (Frm4498U_ADD.4.vb:73).
+        ' The violation of the last decade of August 2025 as the violation card saves it (Frm4498U_ADD.AddViolation.vb:73).
         Dim norm = Insert(db.ConnectionString(), "TYPES_VIOLATIONS_INSERT", "@VIOLATION_TYPE", "@N_ACCEPT_AKT", "181-И",
                           "@D_ACCEPT_AKT", New Date(2017, 8, 16), "@N_PUNKT", "5.7", "@NAME_REGULATORY_ACT", "Инструкция 181-И")
         Dim violation = Insert(db.ConnectionString(), "VIOLATIONS_INSERT", "@VIOLATION_ID", "@UID", 1, "@YEAR", "2025", "@MONTH", "08", "@DECADE", 3,

@@ -916,7 +916,7 @@ Public Class Jobs14_FtsTests
         Dim tag = (Date.Now.Ticks Mod 9000 + 1000).ToString()
         Dim client = "ООО «Газ-А " & tag & "»"
         Dim resident = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@NAMER", client, "@NAMER_FOR_LIST", client)
-        ' Two UK, each with the request as the UK card makes it (FrmUK_Contract.12.vb:20) and its signed message, named as
+        ' Two UK, each with the request as the UK card makes it (FrmUK_Contract.U172Requests.vb:20) and its signed message, named as
         ' the program names it (14.15).
         For Each uk In {"1", "2"}
             Dim ps = Insert(db.ConnectionString(), "PS_INSERT", "@PS_ID", "@RESIDENT_ID", resident, "@N_PS", "2406" & tag & "/1000/0000/1/" & uk)

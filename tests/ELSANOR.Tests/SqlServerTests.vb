@@ -9,7 +9,7 @@ Public Class SqlServerTests
         Me.db = db
     End Sub
 
-    ' As FrmRESIDENT.5.vb saves a new client: the key comes back in an OUTPUT parameter.
+    ' As FrmRESIDENT.Save.vb saves a new client: the key comes back in an OUTPUT parameter.
     Private Function InsertResident(con As SqlConnection, tx As SqlTransaction, name As String) As Integer
         Dim cmd As New SqlCommand("RESIDENTS_INSERT", con, tx) With {.CommandType = CommandType.StoredProcedure}
         cmd.Parameters.AddWithValue("@BANK_ID", 1)
@@ -25,7 +25,7 @@ Public Class SqlServerTests
         Return cmd.Parameters("@RESIDENT_ID").Value
     End Function
 
-    ' As Vk.31.vb reads a client back: parameterised EXECUTE text filled into a DataSet.
+    ' As VK.DuplicatesExcelAndErrors.vb reads a client back: parameterised EXECUTE text filled into a DataSet.
     Private Function SelectResident(con As SqlConnection, id As Integer) As DataTable
         Dim ds As New DataSet
         Dim da As New SqlDataAdapter("EXECUTE RESIDENTS_SELECT_BY_ID @BANK_ID = @BANK_ID, @RESIDENT_ID = @RESIDENT_ID, @NSET = @NSET", con)
@@ -52,7 +52,7 @@ Public Class SqlServerTests
         End Using
     End Sub
 
-    ' As VK.8.vb adds working days: a scalar function in SELECT text; Friday 11.12.2026 + 1 is Monday.
+    ' As VK.PassportReadsAndTunerData.vb adds working days: a scalar function in SELECT text; Friday 11.12.2026 + 1 is Monday.
     <Fact>
     Public Sub WorkingDayFunction_SkipsTheWeekend()
         Using con As New SqlConnection(db.ConnectionString())
@@ -64,7 +64,7 @@ Public Class SqlServerTests
         End Using
     End Sub
 
-    ' As FrmUK_Credit.11.vb saves: a client-side transaction, rolled back on an error.
+    ' As FrmUK_Credit.SaveUkInfo.vb saves: a client-side transaction, rolled back on an error.
     <Fact>
     Public Sub RolledBackInsert_IsGone()
         Using con As New SqlConnection(db.ConnectionString())

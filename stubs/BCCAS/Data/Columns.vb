@@ -86,7 +86,7 @@ Namespace BCCAS.Data
                 Case StyleFormat.Date, StyleFormat.D, StyleFormat.Data, StyleFormat.DATE_STYLE, StyleFormat.DateFormat, StyleFormat.DateFormat2,
                      StyleFormat.DateString, StyleFormat.ShortDate, StyleFormat.ShortDateY4, StyleFormat.StyleDate, StyleFormat.FormatDate,
                      StyleFormat.GridDateStyle, StyleFormat.Date_DDMMYYYY, StyleFormat.DateFl1, StyleFormat.DayMonthYear, StyleFormat.DateTime_Format, StyleFormat.DateYearMonthDay
-                    ' (DATETIME_FORMAT: the UK card's transfer dates, which the card reads back as dd.MM.yyyy, FrmUK_Contract.9.vb;
+                    ' (DATETIME_FORMAT: the UK card's transfer dates, which the card reads back as dd.MM.yyyy, FrmUK_Contract.SaveUkInfo.vb;
                     ' DateYearMonthDay, a date without its time: the periods of Frm664_RestSelect, read back so by Frm664_PeriodTuner.)
                     Return "dd.MM.yyyy"
                 Case StyleFormat.DateTime, StyleFormat.Date_Time, StyleFormat.Date_DateAndTime, StyleFormat.DateTime_DateAndTime,
