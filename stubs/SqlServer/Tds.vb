@@ -202,13 +202,11 @@ Public Class TdsType
             Case DECIMALN, NUMERICN
                 Dim mag(15) As Byte
                 Array.Copy(b, 1, mag, 0, Math.Min(16, b.Length - 1))
-                Dim v As New Decimal(BitConverter.ToInt32(mag, 0), BitConverter.ToInt32(mag, 4), BitConverter.ToInt32(mag, 8), b(0) = 0, Scale)
-                Return v
+                Return New Decimal(BitConverter.ToInt32(mag, 0), BitConverter.ToInt32(mag, 4), BitConverter.ToInt32(mag, 8), b(0) = 0, Scale)
             Case GUIDTYPE : Return New Guid(b)
             Case BIGVARBINARY, BIGBINARY, IMAGE : Return b
             Case XML
-                Dim s = Encoding.Unicode.GetString(b)
-                Return s.TrimStart(ChrW(&HFEFF))
+                Return Encoding.Unicode.GetString(b).TrimStart(ChrW(&HFEFF))
         End Select
         If IsChar Then Return CharEncoding().GetString(b)
         Return b
