@@ -37,8 +37,7 @@ Public Class SqlText
     End Function
 
     Public Shared Function Parse(text As String) As SqlCall
-        Dim p As New SqlText(text)
-        Return p.ParseCall()
+        Return New SqlText(text).ParseCall()
     End Function
 
     Private Sub SkipSpace()
