@@ -213,9 +213,8 @@ Public Class SqlStore
                 Return NextNumber(name.Substring(0, def), procs(name).Sets(0)(0), args)
             End If
             If info Is Nothing Then info = New ProcInfo With {.Table = ""}
-            Dim sv = Split(name)
             Dim tableName = TableOf(name, info)
-            Dim verb = sv.Item2
+            Dim verb = Split(name).Item2
             ' PS_UK_CONVERT brings a passport to the form of 181-И or back: its row takes the passed PRIZ_138.
             If name = "PS_UK_CONVERT" Then tableName = "PS" : verb = "UPDATE"
             ' A name without a verb whose line names a table (the schema queries) reads that table; naming its key
