@@ -3727,7 +3727,7 @@ Public Class SqlStore
         Next
     End Sub
 
-    ' ---------------------------------------------------------------- scalar functions (notes/db.md §1.2, §6)
+    ' ---------------------------------------------------------------- scalar functions
 
     Private Function CallFunction(name As String, args As List(Of SqlArg), res As CallResult) As Boolean
         Dim v As Object
