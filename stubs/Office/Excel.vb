@@ -276,8 +276,7 @@ Namespace ExcelAutomation
         Public ReadOnly Property Rows(Optional ByVal Index As Object = Nothing) As Range
             Get
                 If Index Is Nothing OrElse TypeOf Index Is Reflection.Missing Then Return New Range(Me, 1, 1, ExcelAutomation.Range.MaxRow, ExcelAutomation.Range.MaxColumn, ExcelAutomation.Range.Whole.Rows)
-                Dim s As String = CStr(Index)
-                Dim parts() As String = s.Split(":"c)
+                Dim parts() As String = CStr(Index).Split(":"c)
                 Dim r1 As Integer = CInt(parts(0))
                 Dim r2 As Integer = If(parts.Length > 1, CInt(parts(1)), r1)
                 Return New Range(Me, Math.Min(r1, r2), 1, Math.Max(r1, r2), ExcelAutomation.Range.MaxColumn, ExcelAutomation.Range.Whole.Rows)
