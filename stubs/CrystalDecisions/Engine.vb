@@ -101,8 +101,7 @@ Namespace CrystalDecisions.CrystalReports.Engine
                 If props Is Nothing Then
                     props = item.GetType().GetProperties().Where(Function(p) p.CanRead AndAlso p.GetIndexParameters().Length = 0).ToArray()
                     For Each p In props
-                        Dim t As Type = If(Nullable.GetUnderlyingType(p.PropertyType), p.PropertyType)
-                        table.Columns.Add(p.Name, t)
+                        table.Columns.Add(p.Name, If(Nullable.GetUnderlyingType(p.PropertyType), p.PropertyType))
                     Next
                 End If
                 table.Rows.Add(props.Select(Function(p) If(p.GetValue(item, Nothing), DBNull.Value)).ToArray())
