@@ -180,7 +180,7 @@ Public Class FrmWARN_168T
         Me.Close()
     End Sub
 
-    Private Sub FrmSPR_CONFIRM_DOUBLE_KeyPress(sender As Object, e As KeyPressEventArgs) Handles MyBase.KeyPress
+    Private Sub FrmWARN_168T_KeyPress(sender As Object, e As KeyPressEventArgs) Handles MyBase.KeyPress
         ' With KeyPreview on, the form sees Enter first. Marking it handled stops the keystroke
         ' reaching the control, and the KeyDown handlers below move focus instead.
         If e.KeyChar = vbCr Then
@@ -300,11 +300,11 @@ Public Class FrmWARN_168T
             Exit Sub
         End If
     End Sub
-    Private Sub txtDZAP_C_TextChanged(sender As Object, e As EventArgs) Handles tbD_DOC_C.TextChanged
+    Private Sub tbD_DOC_C_TextChanged(sender As Object, e As EventArgs) Handles tbD_DOC_C.TextChanged
         '------------------------------------------------------------------------
         FiltrInputDate(tbD_DOC_C)
     End Sub
-    Private Sub txtDZAP_C_LostFocus(sender As Object, e As EventArgs) Handles tbD_DOC_C.LostFocus
+    Private Sub tbD_DOC_C_LostFocus(sender As Object, e As EventArgs) Handles tbD_DOC_C.LostFocus
         '------------------------------------------------------------------------
         FormatInputDate(tbD_DOC_C, True)
         Exit Sub
@@ -317,11 +317,11 @@ Public Class FrmWARN_168T
             Exit Sub
         End If
     End Sub
-    Private Sub txtDZAP_PO_TextChanged(sender As Object, e As EventArgs) Handles tbD_DOC_PO.TextChanged
+    Private Sub tbD_DOC_PO_TextChanged(sender As Object, e As EventArgs) Handles tbD_DOC_PO.TextChanged
         '------------------------------------------------------------------------
         FiltrInputDate(tbD_DOC_PO)
     End Sub
-    Private Sub txtDZAP_PO_LostFocus(sender As Object, e As EventArgs) Handles tbD_DOC_PO.LostFocus
+    Private Sub tbD_DOC_PO_LostFocus(sender As Object, e As EventArgs) Handles tbD_DOC_PO.LostFocus
         '------------------------------------------------------------------------
         FormatInputDate(tbD_DOC_PO, True)
         Exit Sub
