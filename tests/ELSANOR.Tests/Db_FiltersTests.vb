@@ -10,7 +10,7 @@ Public Class Db_FiltersTests
     End Sub
 
     Private Shared Function Listed(frm As MDI.IMDI, column As String) As List(Of String)
-        Return CType(frm.Table, DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(column).Value)).OrderBy(Function(x) x).ToList()
+        Return frm.Table.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(column).Value)).OrderBy(Function(x) x).ToList()
     End Function
 
     Private Shared Sub Choose(frm As Form, menu As ContextMenuStrip, item As ToolStripItem, Optional handler As String = "DocumentsContextMenuFilter_ItemClicked")
@@ -265,7 +265,7 @@ Public Class Db_FiltersTests
             jobs.AddDocument(ps, "А-1", "70")
             Dim excluded = jobs.AddDocument(ps, "А-2", "30")
             Dim frm = jobs.Open(Of FrmMDI_PD)(MDI.MDIForm.PD)
-            CType(frm.Table, BCCAS.Data.GridView).SetCurrentRow(New BCCAS.Data.PrimaryKey From {{"PD_ID", excluded}})
+            frm.Table.SetCurrentRow(New BCCAS.Data.PrimaryKey From {{"PD_ID", excluded}})
             jobs.Answering(Sub() frm.Exclude(), DialogResult.Yes)
             Try
                 Choose(frm, frm.DocumentsContextMenuFilter, frm.menuFilterOutSPD)

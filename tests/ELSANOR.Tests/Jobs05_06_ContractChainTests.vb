@@ -33,7 +33,7 @@ Public Class Jobs05_06_ContractChainTests
     End Function
 
     Private Shared Function Cells(grid As BCCAS.Data.GridView, column As String) As String()
-        Return CType(grid, DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(column).FormattedValue)).ToArray()
+        Return grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(column).FormattedValue)).ToArray()
     End Function
 
     ''' <summary>The texts a card's old-style grid paints in the given columns of its first row (Mono's own formatting).</summary>

@@ -151,11 +151,11 @@ Public Class Jobs05_09EditorsTests
                 answers.Answer(Of FrmDOGOVOR_Contract)(
                     Sub(d)
                         DocumentJobs.Handler(d, "btnAddOplata_Click", d.btnAddOplata, EventArgs.Empty)
-                        listed = CType(d.gridOPLATA_DOGOVOR, DataGridView).RowCount
+                        listed = d.gridOPLATA_DOGOVOR.RowCount
                         row = jobs.Rows("OPLATA_DOGOVOR_SELECT", "@RESIDENT_ID", jobs.ResidentID, "@DOG_ID", a).Rows.Cast(Of DataRow).Single()
                         ' The payment removed again from the card's list (1.18: the list's OPL_ID is the payment's key).
                         DocumentJobs.Handler(d, "btnRemoveOplata_Click", d.btnRemoveOplata, EventArgs.Empty)
-                        left = CType(d.gridOPLATA_DOGOVOR, DataGridView).RowCount
+                        left = d.gridOPLATA_DOGOVOR.RowCount
                     End Sub)
                 answers.Answer(Of FrmOPLATA_DOGOVORD)(
                     Sub(p)
@@ -722,10 +722,10 @@ Public Class Jobs05_09EditorsTests
             jobs.AddOperation("15", "10", nPS)
             ' The certificate list and its operations show the UK's number (N_PS by PS_ID).
             Dim svo = jobs.Open(Of FrmMDI_SVO)(MDI.MDIForm.SVO)
-            Assert.Equal(nPS, CType(svo.Table, DataGridView).Rows(0).Cells("SVO_N_PS").Value.ToString().Trim())
-            Assert.Equal(nPS, CType(svo.GridVO, DataGridView).Rows(0).Cells("N_PS").Value.ToString().Trim())
+            Assert.Equal(nPS, svo.Table.Rows(0).Cells("SVO_N_PS").Value.ToString().Trim())
+            Assert.Equal(nPS, svo.GridVO.Rows(0).Cells("N_PS").Value.ToString().Trim())
             Dim frm = jobs.Open(Of FrmMDI_VO)(MDI.MDIForm.VO)
-            Assert.Equal(nPS, String.Format("{0}", CType(frm.Table, DataGridView).Rows(0).Cells("N_PS_N_DOG_D_DOG").Value).Trim()) ' «Номер УК или номер / дата контракта»
+            Assert.Equal(nPS, String.Format("{0}", frm.Table.Rows(0).Cells("N_PS_N_DOG_D_DOG").Value).Trim()) ' «Номер УК или номер / дата контракта»
             Dim shown As String = Nothing, sum As Decimal
             Using answers = New ModalAnswers()
                 answers.Answer(Of FrmOplataD)(

@@ -158,7 +158,7 @@ Public Class DocumentJobs
             If spr = 0 Then
                 frm.Add("2")
             Else
-                frm.GridSPD.CurrentCell = CType(frm.GridSPD, DataGridView).Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PS_ID").Value) = ps AndAlso CInt(r.Cells("SPR_ID").Value) = spr).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+                frm.GridSPD.CurrentCell = frm.GridSPD.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PS_ID").Value) = ps AndAlso CInt(r.Cells("SPR_ID").Value) = spr).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
                 frm.AddPD()
             End If
             Assert.True(answers.Texts.Count >= 1 AndAlso answers.Texts(0).Contains(If(spr = 0, "Справка добавлена.", "Подтверждающий документ добавлен.")), String.Join(" | ", answers.Texts))

@@ -9,7 +9,7 @@ Public Class Jobs05_ContractsTests
     End Sub
 
     Private Shared Function Listed(grid As BCCAS.Data.GridView) As List(Of Integer)
-        Return CType(grid, DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("DOG_ID").Value)).OrderBy(Function(x) x).ToList()
+        Return grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("DOG_ID").Value)).OrderBy(Function(x) x).ToList()
     End Function
 
     <Fact>
@@ -36,9 +36,9 @@ Public Class Jobs05_ContractsTests
             Assert.Equal({c, a, b}, Listed(frm.Table))
             Assert.Contains(MDI.CurrentID.DOG_ID, {a, b, c})
             ' Each names its counterparty; К-1 its UK's number, date and date taken off the register, the others none.
-            Assert.All(CType(frm.Table, DataGridView).Rows.Cast(Of DataGridViewRow), Sub(r) Assert.Equal("Lieferant GmbH", r.Cells("IN_PART_NAMEP").FormattedValue))
+            Assert.All(frm.Table.Rows.Cast(Of DataGridViewRow), Sub(r) Assert.Equal("Lieferant GmbH", r.Cells("IN_PART_NAMEP").FormattedValue))
             Dim shown = Function(r As DataGridViewRow) String.Join(" | ", {"LAST_N_PS", "LAST_D_PS", "LAST_D_CLOSE"}.Select(Function(k) CStr(r.Cells(k).FormattedValue).Trim()))
-            Dim rows = CType(frm.Table, DataGridView).Rows.Cast(Of DataGridViewRow).ToDictionary(Function(r) CInt(r.Cells("DOG_ID").Value))
+            Dim rows = frm.Table.Rows.Cast(Of DataGridViewRow).ToDictionary(Function(r) CInt(r.Cells("DOG_ID").Value))
             Assert.Equal(CStr(uk("N_PS")).Trim() & " | " & CDate(uk("D_PS")).ToString("dd.MM.yyyy") & " | " & Common.gBaseDate.ToString("dd.MM.yyyy"), shown(rows(c)))
             Assert.Equal(" |  | ", shown(rows(a)))
             Assert.Equal(" |  | ", shown(rows(b)))
@@ -68,7 +68,7 @@ Public Class Jobs05_ContractsTests
             If Not none.SplitContainerDogovor.Panel2Collapsed Then DocumentJobs.Handler(none, "DogovorHistory")
             DocumentJobs.Handler(none, "DocumentsContextMenu_ItemClicked", none.DOGContextMenu, New ToolStripItemClickedEventArgs(none.DOGMenuHistory))
             Assert.False(none.SplitContainerDogovor.Panel2Collapsed)
-            Assert.Equal(0, CType(none.GridNPP, DataGridView).Rows.Count)
+            Assert.Equal(0, none.GridNPP.Rows.Count)
 
             ' К-1 with a UK on it (registered in the UK card), taken off the register (FrmUK_Close), and an addendum to К-1.
             Dim ps = jobs.RegisterUK()
@@ -93,18 +93,18 @@ Public Class Jobs05_ContractsTests
             frm = jobs.Open(Of FrmMDI_DOGOVOR)(MDI.MDIForm.Dogovor)
 
             If Not frm.SplitContainerDogovor.Panel2Collapsed Then DocumentJobs.Handler(frm, "DogovorHistory")
-            Assert.Equal(0, CType(frm.GridNPP, DataGridView).Rows.Count)
+            Assert.Equal(0, frm.GridNPP.Rows.Count)
             DocumentJobs.Handler(frm, "DogovorHistory")
 
             Assert.False(frm.SplitContainerDogovor.Panel2Collapsed)
-            Assert.Equal({1, 2}, CType(frm.GridNPP, DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("DOG_NPP").Value)).OrderBy(Function(x) x).ToArray())
+            Assert.Equal({1, 2}, frm.GridNPP.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("DOG_NPP").Value)).OrderBy(Function(x) x).ToArray())
             ' Each version names the contract's UK: «Номер УК», «Дата УК», «Дата снятия с учёта УК».
-            Assert.All(CType(frm.GridNPP, DataGridView).Rows.Cast(Of DataGridViewRow),
+            Assert.All(frm.GridNPP.Rows.Cast(Of DataGridViewRow),
                        Sub(r) Assert.Equal(CStr(uk("N_PS")).Trim() & " | " & CDate(uk("D_PS")).ToString("dd.MM.yyyy") & " | " & Common.gBaseDate.ToString("dd.MM.yyyy"),
                                            String.Join(" | ", {"N_PS", "D_PS", "D_CLOSE"}.Select(Function(k) String.Format("{0:dd.MM.yyyy}", r.Cells(k).Value).Trim()))))
             ' The open addendum's menu offers «Удалить» and «Закрыть…»; closed by it, «Открыть…» and no «Удалить».
             Dim menu = Function()
-                           frm.GridNPP.SetCurrentRow(CType(frm.GridNPP, DataGridView).Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("DOG_NPP").Value) = 2).Index)
+                           frm.GridNPP.SetCurrentRow(frm.GridNPP.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("DOG_NPP").Value) = 2).Index)
                            DocumentJobs.Handler(frm, "NPPContextMenu_Opening", frm.NPPContextMenu, New ComponentModel.CancelEventArgs())
                            Return frm.NPPMenuDelete.Enabled & " " & frm.NPPMenuLock.Text
                        End Function

@@ -14,7 +14,7 @@ Public Class Jobs06_UkPsTests
     End Function
 
     Private Shared Function Listed(frm As FrmMDI_UK) As List(Of Integer)
-        Return CType(frm.Table, DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("PS_ID").Value)).OrderBy(Function(x) x).ToList()
+        Return frm.Table.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("PS_ID").Value)).OrderBy(Function(x) x).ToList()
     End Function
 
     <Fact>
@@ -28,12 +28,12 @@ Public Class Jobs06_UkPsTests
             Assert.Equal({b, a}, Listed(frm))
             Assert.Contains(MDI.CurrentID.PS_ID, {a, b})
             ' «Тип документа» and «Нормативный правовой акт Банка России»: the 181-И UK and the 138-И passport.
-            Dim shown = Function(ps As Integer) String.Join(" | ", {"PS_TYPE", "ACT"}.Select(Function(k) CStr(CType(frm.Table, DataGridView).Rows.Cast(Of DataGridViewRow).
+            Dim shown = Function(ps As Integer) String.Join(" | ", {"PS_TYPE", "ACT"}.Select(Function(k) CStr(frm.Table.Rows.Cast(Of DataGridViewRow).
                 Single(Function(r) CInt(r.Cells("PS_ID").Value) = ps).Cells(k).FormattedValue).Trim()))
             Assert.Equal("УК | 181-И", shown(a))
             Assert.Equal("ПС | 138-И", shown(b))
             ' A UK typed in its card (no load date) is not blue «загруженные и неавторизованные» (its end date past: purple).
-            Assert.Equal(Color.Purple, frm.GridUK.GetRowColor(CType(frm.Table, DataGridView).Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PS_ID").Value) = a).Index))
+            Assert.Equal(Color.Purple, frm.GridUK.GetRowColor(frm.Table.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PS_ID").Value) = a).Index))
         End Using
     End Sub
 

@@ -83,7 +83,7 @@ Public Class Jobs07_PaymentEditorTests
             Dim opl = jobs.AddPayment("100", nPS:=nPS)
             Assert.Equal(ps, CInt(jobs.Rows("OPLATA_SEL_BY_ID", "@OPL_ID", opl).Rows(0)("PS_ID")))
             Dim list = jobs.Open(Of FrmMDI_OPLATA)(MDI.MDIForm.Oplata)
-            Assert.Equal(nPS.Trim(), CType(list.Table, DataGridView).Rows(0).Cells("N_PS").Value.ToString().Trim())
+            Assert.Equal(nPS.Trim(), list.Table.Rows(0).Cells("N_PS").Value.ToString().Trim())
             Dim shown As String = Nothing
             Dim texts = InEditor(list, Sub(f) shown = Control(Of ComboBox)(f, "cmbPS").Text.Trim() & " " & Control(Of TextBox)(f, "tbVID_KONTR").Text, edit:=True)
             Assert.Empty(texts)

@@ -14,7 +14,7 @@ Public Class Jobs07_PaymentsTests
     End Function
 
     Friend Shared Function Listed(frm As FrmMDI_OPLATA) As List(Of Integer)
-        Return CType(frm.Table, DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("OPL_ID").Value)).ToList()
+        Return frm.Table.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("OPL_ID").Value)).ToList()
     End Function
 
     <Fact>
@@ -130,7 +130,7 @@ Public Class Jobs07_PaymentsTests
             Dim first = Payment(jobs, 1, "1", "840", 100D, "840", 100D)
             Dim second = Payment(jobs, 2, "1", "840", 10D, "840", 10D)
             Dim frm = jobs.Open(Of FrmMDI_OPLATA)(MDI.MDIForm.Oplata)
-            CType(frm.Table, BCCAS.Data.GridView).SetCurrentRow(New BCCAS.Data.PrimaryKey From {{"OPL_ID", first}})
+            frm.Table.SetCurrentRow(New BCCAS.Data.PrimaryKey From {{"OPL_ID", first}})
             jobs.Answering(Sub() frm.Authorise())
             Try
                 DocumentJobs.Handler(frm, "DocumentsContextMenuFilter_ItemClicked", frm.DocumentsContextMenuFilter, New ToolStripItemClickedEventArgs(frm.menuFilterNoAuthorise))

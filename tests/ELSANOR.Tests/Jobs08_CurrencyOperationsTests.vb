@@ -9,7 +9,7 @@ Public Class Jobs08_CurrencyOperationsTests
     End Sub
 
     Private Shared Function Listed(grid As BCCAS.Data.GridView, column As String) As List(Of Integer)
-        Return CType(grid, DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells(column).Value)).OrderBy(Function(x) x).ToList()
+        Return grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells(column).Value)).OrderBy(Function(x) x).ToList()
     End Function
 
     <Fact>
@@ -23,7 +23,7 @@ Public Class Jobs08_CurrencyOperationsTests
             Assert.Equal({a, b}, Listed(frm.Table, "VO_ID"))
             Assert.Contains(MDI.CurrentID.VO_ID, {a, b})
             ' Each with its card's instruction and, under no UK, the number and date of the contract it names.
-            Assert.All(CType(frm.Table, DataGridView).Rows.Cast(Of DataGridViewRow), Sub(r) Assert.Equal("181-И | К-7 / 10.01.2024", String.Format("{0} | {1}", r.Cells("PRIZ_138_TEXT").Value, r.Cells("N_PS_N_DOG_D_DOG").Value)))
+            Assert.All(frm.Table.Rows.Cast(Of DataGridViewRow), Sub(r) Assert.Equal("181-И | К-7 / 10.01.2024", String.Format("{0} | {1}", r.Cells("PRIZ_138_TEXT").Value, r.Cells("N_PS_N_DOG_D_DOG").Value)))
         End Using
     End Sub
 
@@ -40,7 +40,7 @@ Public Class Jobs08_CurrencyOperationsTests
             DocumentJobs.Handler(frm, "VOContextMenu_Opening", frm.VOContextMenu, New System.ComponentModel.CancelEventArgs())
             Assert.Equal("Закрыть документ для редактирования", frm.VOMenuLock.Text) ' the typed operation is open
             ' «Нормативный правовой акт Банка России» and, on a contract without a UK, «Общие для всех строк номер УК или номер / дата контракта».
-            Dim shown = CType(frm.Table, DataGridView).Rows(0).Cells
+            Dim shown = frm.Table.Rows(0).Cells
             Assert.Equal("181-И | К-7 / 10.01.2024", String.Format("{0} | {1}", shown("PRIZ_138_TEXT").Value, shown("SVO_N_PS").Value))
 
             ' A second operation entered in the current certificate («Добавить операцию»): still one row for the certificate.
@@ -67,7 +67,7 @@ Public Class Jobs08_CurrencyOperationsTests
             frm = jobs.Open(Of FrmMDI_SVO)(MDI.MDIForm.SVO)
             Assert.Equal({CInt(jobs.Rows("SPR_VAL_OPR_SELECT_BY_ID", "@VO_ID", a).Rows(0)("SPR_ID"))}, Listed(frm.Table, "SPR_ID"))
             Assert.Equal(2, Listed(frm.GridVO, "VO_ID").Count)
-            Assert.Equal(2, CInt(CType(frm.Table, DataGridView).Rows(0).Cells("N_ROWS").Value)) ' «Количество строк»
+            Assert.Equal(2, CInt(frm.Table.Rows(0).Cells("N_ROWS").Value)) ' «Количество строк»
         End Using
     End Sub
 

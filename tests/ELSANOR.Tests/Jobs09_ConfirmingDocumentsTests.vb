@@ -9,7 +9,7 @@ Public Class Jobs09_ConfirmingDocumentsTests
     End Sub
 
     Private Shared Function Listed(grid As BCCAS.Data.GridView, column As String) As List(Of Integer)
-        Return CType(grid, DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells(column).Value)).OrderBy(Function(x) x).ToList()
+        Return grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells(column).Value)).OrderBy(Function(x) x).ToList()
     End Function
 
     <Fact>
@@ -54,16 +54,16 @@ Public Class Jobs09_ConfirmingDocumentsTests
             ' Each with its UK's number (N_PS by PS_ID) and its contract's number and date (the UK's К-1; the third's К-47).
             Dim nPS = CStr(jobs.Rows("UK_SELECT", "@PS_ID", ps).Rows(0)("N_PS")).Trim()
             Assert.Equal({nPS & " | К-1 | 10.01.2024", nPS & " | К-1 | 10.01.2024", " | К-47 | 10.01.2024"},
-                         CType(frm.Table, DataGridView).Rows.Cast(Of DataGridViewRow).OrderBy(Function(r) CInt(r.Cells("PD_ID").Value)).
+                         frm.Table.Rows.Cast(Of DataGridViewRow).OrderBy(Function(r) CInt(r.Cells("PD_ID").Value)).
                              Select(Function(r) String.Join(" | ", {"N_PS", "N_KONTR", "D_KONTR"}.Select(Function(k) String.Format("{0:dd.MM.yyyy}", r.Cells(k).Value).Trim()))))
-            Assert.All(CType(frm.Table, DataGridView).Rows.Cast(Of DataGridViewRow), Sub(r) Assert.Equal("181-И", String.Format("{0}", r.Cells("PRIZ_138_TEXT").Value))) ' the card's instruction
+            Assert.All(frm.Table.Rows.Cast(Of DataGridViewRow), Sub(r) Assert.Equal("181-И", String.Format("{0}", r.Cells("PRIZ_138_TEXT").Value))) ' the card's instruction
 
             ' A second PD typed in the first one's certificate; «Изменить» on the first opens its card with its fields and its
             ' certificate's: number, date of presentation, the lowest and highest number of its PD.
             Dim spr = CInt(jobs.Rows("SPR_CONFIRM_SELECT_BY_ID", "@PD_ID", a).Rows(0)("SPR_ID"))
             jobs.AddDocument(ps, "ГТД-3", "5", spr:=spr)
             frm = jobs.Open(Of FrmMDI_PD)(MDI.MDIForm.PD)
-            frm.Table.CurrentCell = CType(frm.Table, DataGridView).Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PD_ID").Value) = a).Cells("PD_ID")
+            frm.Table.CurrentCell = frm.Table.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PD_ID").Value) = a).Cells("PD_ID")
             Dim shown As String = Nothing
             Using answers = New ModalAnswers().Answer(Of FrmPDD)(Sub(d) shown = String.Join(" | ", d.Text, d.cmbNumberSpravki.Text, d.tbD_PRED.Text, d.tbNPP_First.Text, d.tbNPP_Last.Text, d.tbNPP.Text, d.tbN_GTD.Text, d.tbSUMK.Text))
                 frm.Edit()
@@ -83,8 +83,8 @@ Public Class Jobs09_ConfirmingDocumentsTests
 
             Dim spd = CInt(jobs.Rows("SPR_CONFIRM_SELECT_BY_ID", "@PD_ID", a).Rows(0)("SPR_ID"))
             Assert.Equal({spd}, Listed(frm.GridSPD, "SPR_ID"))
-            Assert.Equal(CStr(jobs.Rows("UK_SELECT", "@PS_ID", ps).Rows(0)("N_PS")).Trim(), CType(frm.GridSPD, DataGridView).Rows(0).Cells("N_PS").Value.ToString().Trim()) ' its UK's number
-            Assert.Equal("181-И", String.Format("{0}", CType(frm.GridSPD, DataGridView).Rows(0).Cells("PRIZ_138_TEXT").Value)) ' its card's instruction
+            Assert.Equal(CStr(jobs.Rows("UK_SELECT", "@PS_ID", ps).Rows(0)("N_PS")).Trim(), frm.GridSPD.Rows(0).Cells("N_PS").Value.ToString().Trim()) ' its UK's number
+            Assert.Equal("181-И", String.Format("{0}", frm.GridSPD.Rows(0).Cells("PRIZ_138_TEXT").Value)) ' its card's instruction
             Assert.Equal(Color.Black, frm.GridSPD.GetRowColor(0)) ' typed in its card: not loaded (no D_LOAD), no blue row
             Assert.Equal({a}, Listed(frm.GridPD, "PD_ID"))
             DocumentJobs.Handler(frm, "PDContextMenu_Opening", frm.PDContextMenu, New System.ComponentModel.CancelEventArgs())
@@ -117,14 +117,14 @@ Public Class Jobs09_ConfirmingDocumentsTests
             DocumentJobs.Handler(frm, "SPDContextMenuFilter_ItemClicked", frm.SPDContextMenuFilter, New ToolStripItemClickedEventArgs(frm.menuFilterAll))
             Assert.Equal({spd}, Listed(frm.GridSPD, "SPR_ID"))
             ' «Количество строк» and the total in the contract's currency: 10 + 5 USD.
-            Dim shown = CType(frm.GridSPD, DataGridView).Rows(0).Cells
+            Dim shown = frm.GridSPD.Rows(0).Cells
             Assert.Equal(Tuple.Create(2, "840", 15D), Tuple.Create(CInt(shown("N_ROWS").Value), CStr(shown("TOTAL_VALK").Value).Trim(), CDec(shown("TOTAL_SUMK").Value)))
             Assert.Equal(2, jobs.Rows("SPR_CONFIRM_SELECT_PD_181I", "@RESIDENT_ID", jobs.ResidentID).Rows.Cast(Of DataRow).Count(Function(r) Not IsDBNull(r("SPR_ID")) AndAlso CInt(r("SPR_ID")) = spd))
 
             ' A document taken out of its certificate (9.7) is no certificate of the list; the list reloads.
             Dim b = jobs.AddDocument(jobs.Rows("SPR_CONFIRM_SELECT_BY_ID", "@PD_ID", a).Rows(0)("PS_ID"), "ГТД-7", "10")
             Dim pd = jobs.Open(Of FrmMDI_PD)(MDI.MDIForm.PD)
-            pd.Table.CurrentCell = CType(pd.Table, DataGridView).Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PD_ID").Value) = b).Cells("PD_ID")
+            pd.Table.CurrentCell = pd.Table.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("PD_ID").Value) = b).Cells("PD_ID")
             jobs.Answering(Sub() pd.Exclude(), DialogResult.Yes)
             frm = jobs.Open(Of FrmMDI_SPD)(MDI.MDIForm.SPD)
             DocumentJobs.Handler(frm, "SPDContextMenuFilter_ItemClicked", frm.SPDContextMenuFilter, New ToolStripItemClickedEventArgs(frm.menuFilterAll))
@@ -136,7 +136,7 @@ Public Class Jobs09_ConfirmingDocumentsTests
             frm = jobs.Open(Of FrmMDI_SPD)(MDI.MDIForm.SPD)
             DocumentJobs.Handler(frm, "SPDContextMenuFilter_ItemClicked", frm.SPDContextMenuFilter, New ToolStripItemClickedEventArgs(frm.menuFilterAll))
             Assert.Equal({Tuple.Create(ps, spd, 2, "840", 15D), Tuple.Create(ps2, spd, 1, "978", 400D)},
-                         CType(frm.GridSPD, DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) Tuple.Create(CInt(r.Cells("PS_ID").Value), CInt(r.Cells("SPR_ID").Value),
+                         frm.GridSPD.Rows.Cast(Of DataGridViewRow).Select(Function(r) Tuple.Create(CInt(r.Cells("PS_ID").Value), CInt(r.Cells("SPR_ID").Value),
                              CInt(r.Cells("N_ROWS").Value), CStr(r.Cells("TOTAL_VALK").Value).Trim(), CDec(r.Cells("TOTAL_SUMK").Value))).OrderBy(Function(t) t.Item1))
         End Using
     End Sub
@@ -200,7 +200,7 @@ Public Class Jobs09_ConfirmingDocumentsTests
             Dim spd = jobs.Rows("SPR_CONFIRM_SELECT_BY_ID", "@PD_ID", fromDt).Rows(0)("SPR_ID")
             Assert.False(IsDBNull(spd))
             frm = jobs.Open(Of FrmMDI_SPD)(MDI.MDIForm.SPD)
-            CType(frm.GridSPD, DataGridView).CurrentCell = CType(frm.GridSPD, DataGridView).Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("SPR_ID").Value) = CInt(spd)).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+            frm.GridSPD.CurrentCell = frm.GridSPD.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("SPR_ID").Value) = CInt(spd)).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
             jobs.Answering(Sub() frm.Delete(), DialogResult.Yes, DialogResult.OK)
 
             Assert.Contains(jobs.Messages, Function(t) t.Contains("Одна ДТ, полученная из ФТС России, была исключена из СПД"))

@@ -46,7 +46,7 @@ Public Class Jobs10_ECopiesTests
     End Function
 
     Private Shared Function Listed(register As FrmMDI_GRAFIC_FILES) As List(Of Integer)
-        Return CType(register.Table, DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("FILES_ID").Value)).ToList()
+        Return register.Table.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("FILES_ID").Value)).ToList()
     End Function
 
     ' 10.1 Документы → Электронные копии документов lists the copies of the client current in the clients' register.

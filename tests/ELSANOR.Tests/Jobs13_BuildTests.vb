@@ -763,7 +763,7 @@ Public Class Jobs13_BuildTests
                         f.btnEdit.PerformClick()
                     End Sub).
                 Answer(Of Frm4498U_ARHOS_JOURNAL_DETAILS)(
-                    Sub(f) messagesShown.AddRange(CType(f.GridDoc, DataGridView).Rows.Cast(Of DataGridViewRow).Select(
+                    Sub(f) messagesShown.AddRange(f.GridDoc.Rows.Cast(Of DataGridViewRow).Select(
                         Function(r) String.Format("{0} {1} {2} {3:dd.MM.yyyy} {4:dd.MM.yyyy HH:mm:ss} {5}", r.Cells("OS_FILENAME").Value, r.Cells("VIOLATIONS_COUNT").Value,
                                                   r.Cells("NUM_OS").Value, r.Cells("DATE_OS").Value, r.Cells("OS_D_MAKE").Value, r.Cells("KVIT_REZ_ES_DESCR").Value))))
                 answers.Yes = True

@@ -219,7 +219,7 @@ Public Class Jobs15_ClientExchangeTests
             Run(main, "toolActions_ItemClicked", main.toolActions, New ToolStripItemClickedEventArgs(main.btnAuthorization))
             Assert.Equal({Color.Black, Color.Blue}, colours())
             Run(main, "mnuVO_Click")
-            operations = CType(DirectCast(main.GetMDIForm(MDI.MDIForm.VO), FrmMDI_VO).Table, DataGridView).Rows.Cast(Of DataGridViewRow).
+            operations = DirectCast(main.GetMDIForm(MDI.MDIForm.VO), FrmMDI_VO).Table.Rows.Cast(Of DataGridViewRow).
                 Select(Function(r) String.Join(" ", {"N_UVED", "KODOP", "SUMP", "N_PS"}.Select(Function(c) Convert.ToString(r.Cells(c).Value)))).ToArray()
             ' Received, it reads loaded and not authorised: blue.
             Assert.Equal(Color.Blue, DirectCast(main.GetMDIForm(MDI.MDIForm.VO), FrmMDI_VO).GridVO.GetRowColor(0))
@@ -227,8 +227,8 @@ Public Class Jobs15_ClientExchangeTests
             ' certificate 21, row 1) offered «Авторизовать документ»; authorised, both black.
             Run(main, "mnuSprValOpr_Click")
             Dim svo = DirectCast(main.GetMDIForm(MDI.MDIForm.SVO), FrmMDI_SVO)
-            Assert.Equal({"1"}, CType(svo.GridSVO, DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) Convert.ToString(r.Cells("SPR_ID").Value)).ToArray())
-            Assert.Equal({"21 1"}, CType(svo.GridVO, DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("SPR_ID_SELNEZO").Value & " " & r.Cells("NPP_SELNEZO").Value).ToArray())
+            Assert.Equal({"1"}, svo.GridSVO.Rows.Cast(Of DataGridViewRow).Select(Function(r) Convert.ToString(r.Cells("SPR_ID").Value)).ToArray())
+            Assert.Equal({"21 1"}, svo.GridVO.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("SPR_ID_SELNEZO").Value & " " & r.Cells("NPP_SELNEZO").Value).ToArray())
             Assert.Equal(Color.Blue, svo.GridSVO.GetRowColor(0))
             Run(svo, "VOContextMenu_Opening", svo.VOContextMenu, New ComponentModel.CancelEventArgs())
             Assert.True(svo.VOMenuAuthorisation.Available AndAlso svo.VOMenuAuthorisation.Text = "Авторизовать документ", svo.VOMenuAuthorisation.Text)
@@ -236,17 +236,17 @@ Public Class Jobs15_ClientExchangeTests
             Assert.Equal({Color.Black, Color.Black}, {svo.GridSVO.GetRowColor(0), svo.GridVO.GetRowColor(0)})
             ' The client's PD certificates («Справки о подтверждающих документах»).
             Run(main, "mnuSprConfirm_Click")
-            certificates = CType(DirectCast(main.GetMDIForm(MDI.MDIForm.SPD), FrmMDI_SPD).GridSPD, DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) Convert.ToString(r.Cells("SPR_ID").Value)).ToArray()
+            certificates = DirectCast(main.GetMDIForm(MDI.MDIForm.SPD), FrmMDI_SPD).GridSPD.Rows.Cast(Of DataGridViewRow).Select(Function(r) Convert.ToString(r.Cells("SPR_ID").Value)).ToArray()
             ' Received, certificate 11 and its PD read loaded and not authorised (blue) in the SPD and PD registers; each PD row
             ' offers «Авторизовать документ» and, authorised from it as the user clicks it, reads black, and so does the certificate.
             Dim spd = DirectCast(main.GetMDIForm(MDI.MDIForm.SPD), FrmMDI_SPD)
             Assert.Equal(Color.Blue, spd.GridSPD.GetRowColor(0))
             Run(main, "mnuPD_Click")
             Dim pd = DirectCast(main.GetMDIForm(MDI.MDIForm.PD), FrmMDI_PD).Table
-            Assert.Equal({Color.Blue, Color.Blue}, CType(pd, DataGridView).Rows.Cast(Of DataGridViewRow).Where(Function(r) CInt(r.Cells("RESIDENT_ID").Value) = client).Select(Function(r) pd.GetRowColor(r.Index)))
+            Assert.Equal({Color.Blue, Color.Blue}, pd.Rows.Cast(Of DataGridViewRow).Where(Function(r) CInt(r.Cells("RESIDENT_ID").Value) = client).Select(Function(r) pd.GetRowColor(r.Index)))
             ' The toolbar's «Изменить» on the first opens its card with its fields and its certificate's (the bank's 1), «Дата загрузки» today,
             ' «Авторизовать» offered and the client programme's certificate 11 and row 1 («Информация о документе в ВК УВЭД»).
-            CType(pd, DataGridView).CurrentCell = CType(pd, DataGridView).Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("RESIDENT_ID").Value) = client AndAlso Convert.ToString(r.Cells("N_GTD").Value) = "10702010/010124/0000001").Cells("N_GTD")
+            pd.CurrentCell = pd.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("RESIDENT_ID").Value) = client AndAlso Convert.ToString(r.Cells("N_GTD").Value) = "10702010/010124/0000001").Cells("N_GTD")
             MDI.SelectDocument(MDI.MDIForm.PD)
             Dim pdCard As String = Nothing
             Using answers = New ModalAnswers().Answer(Of FrmPDD)(Sub(d) pdCard = String.Join(" | ", d.Text, d.cmbNumberSpravki.Text, d.tbNPP_First.Text, d.tbNPP_Last.Text, d.tbNPP.Text, d.tbN_GTD.Text, d.tbD_DOC.Text, Left(d.tbD_LOAD.Text, 10), d.BtnAutor.Text, d.BtnAutor.Enabled, d.tbSPR_ID_SELNEZO.Text, d.tbNPP_SELNEZO.Text))
@@ -256,7 +256,7 @@ Public Class Jobs15_ClientExchangeTests
             Assert.Equal(String.Join(" | ", "Редактирование подтверждающего документа", "1", "1", "2", "1", "10702010/010124/0000001", "10.01.2024", Today.ToString("dd.MM.yyyy"), "Авторизовать", True, "11", "1"), pdCard)
             Run(main, "mnuSprConfirm_Click")
             For i = 0 To spd.GridPD.RowCount - 1
-                spd.GridPD.CurrentCell = CType(spd.GridPD, DataGridView).Rows(i).Cells("N_GTD")
+                spd.GridPD.CurrentCell = spd.GridPD.Rows(i).Cells("N_GTD")
                 Run(spd, "PDContextMenu_Opening", spd.PDContextMenu, New ComponentModel.CancelEventArgs())
                 Assert.True(spd.PDMenuAuthorisation.Available AndAlso spd.PDMenuAuthorisation.Text = "Авторизовать документ")
                 Run(spd, "PDContextMenu_ItemClicked", spd.PDContextMenu, New ToolStripItemClickedEventArgs(spd.PDMenuAuthorisation))
