@@ -340,7 +340,7 @@ Public Class Jobs01_ApplicationTests
                 main.Width = 777
                 Run(main, "mnuExit_Click")
                 Assert.True(main.Visible)
-                Assert.NotEqual("777", CStr(sStartWight))
+                Assert.NotEqual("777", sStartWight)
             Finally
                 CloseMainWindow()
             End Try
