@@ -51,7 +51,7 @@ Public Class Jobs13_ExchangeTests
         Dim folder = Function(prefix As String) Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), prefix & Guid.NewGuid().ToString("N"))).FullName
         Dim esDir = folder("esdt_"), kvitDir = folder("kvit_"), protocols = folder("prot_"), outDir = Path.Combine(Path.GetTempPath(), "kvit_" & Guid.NewGuid().ToString("N"))
         ' Two ES of another bank's DT, received by Приём ЭС (14.1, FrmGTD_ES): each has its receipt written and stored.
-        Dim nEs = CLng(Date.Now.Ticks Mod 1000000000L) * 10 + 5
+        Dim nEs = (Date.Now.Ticks Mod 1000000000L) * 10 + 5
         Dim messages = {Jobs14_FtsTests.GtdEs(esDir, nEs, "2000", "", ""), Jobs14_FtsTests.GtdEs(esDir, nEs + 1, "2000", "", "")}
         Dim main = MainWindow()
         Dim kept = {Common.gPathFromFTS_1459PP_EM, Common.gPathToFTS_1459PP_KVIT, Common.gPathProtokol}

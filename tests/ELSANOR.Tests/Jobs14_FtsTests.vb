@@ -64,7 +64,7 @@ Public Class Jobs14_FtsTests
     Public Sub GtdEs_TakesTheMessagesAndWritesTheirReceipts()
         ReadBCCASSET()
         Dim esDir = NewFolder("esdt_"), kvitDir = NewFolder("kvit_"), chosenDir = NewFolder("kvit_"), protocols = NewFolder("prot_")
-        Dim nEs = CLng(Date.Now.Ticks Mod 1000000000L) * 10
+        Dim nEs = (Date.Now.Ticks Mod 1000000000L) * 10
         ' The DT's UK: one registered in its card on a contract of the client (the DT names its number and INN).
         Dim resident, uk As Integer, nPc, inn As String
         Using jobs As New DocumentJobs(db)
@@ -160,7 +160,7 @@ Public Class Jobs14_FtsTests
     Public Sub StatEs_TakesTheMessagesAndWritesTheirReceipts()
         ReadBCCASSET()
         Dim esDir = NewFolder("essf_"), kvitDir = NewFolder("kvit_"), protocols = NewFolder("prot_")
-        Dim nEs = CLng(Date.Now.Ticks Mod 1000000000L) * 10
+        Dim nEs = (Date.Now.Ticks Mod 1000000000L) * 10
         ' The form's UK: one registered in its card on a contract of 1000 USD.
         Dim resident, uk As Integer, nPc As String
         Using jobs As New DocumentJobs(db)
@@ -257,7 +257,7 @@ Public Class Jobs14_FtsTests
         Using jobs As New DocumentJobs(db)
             nPc = CStr(jobs.Rows("PS_SELECT_BY_ID", "@PS_ID", jobs.RegisterUK()).Rows(0)("N_PS"))
         End Using
-        Dim made = StatEs(esDir, CLng(Date.Now.Ticks Mod 1000000000L) * 10 + 5, "1000", nPc), day = Date.Today.AddDays(-3).ToString("ddMMyy")
+        Dim made = StatEs(esDir, (Date.Now.Ticks Mod 1000000000L) * 10 + 5, "1000", nPc), day = Date.Today.AddDays(-3).ToString("ddMMyy")
         Dim es = made.Replace("10702070_" & day & "_", "10702070_12AB56_")
         File.WriteAllText(Path.Combine(esDir, es), File.ReadAllText(Path.Combine(esDir, made), Text.Encoding.Default).Replace(made, es).Replace("10702070/" & day & "/", "10702070/12AB56/"), Text.Encoding.Default)
         File.Delete(Path.Combine(esDir, made))
@@ -618,7 +618,7 @@ Public Class Jobs14_FtsTests
     Public Sub StatFormsList_ListsAndUnloadsToExcel()
         ReadBCCASSET()
         Dim esDir = NewFolder("essf_"), kvitDir = NewFolder("kvit_"), protocols = NewFolder("prot_")
-        Dim nEs = CLng(Date.Now.Ticks Mod 1000000000L) * 10 + 5
+        Dim nEs = (Date.Now.Ticks Mod 1000000000L) * 10 + 5
         ' The form's UK: one registered in its card on a contract of the client.
         Dim nPc As String
         Using jobs As New DocumentJobs(db)
