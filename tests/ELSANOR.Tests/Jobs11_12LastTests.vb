@@ -1,4 +1,4 @@
-' Jobs of groups 11 and 14 left over by the earlier helpers: the 0409664 comparison with the fixed periods and the
+' Jobs of groups 11 and 14 left by the other job test classes: the 0409664 comparison with the fixed periods and the
 ' 172-У receipts of the messages, each opened as its menu opens it and checked on its effect.
 Imports System.IO
 Imports System.Reflection
