@@ -11,7 +11,7 @@ Public Class Jobs13_ArchivesTests
     End Sub
 
     Private Shared Function NewFolder() As String
-        Dim folder = Path.Combine(Path.GetTempPath(), "s8arj_" & Guid.NewGuid().ToString("N"))
+        Dim folder = Path.Combine(Path.GetTempPath(), "arj13_" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
         Return folder
     End Function
