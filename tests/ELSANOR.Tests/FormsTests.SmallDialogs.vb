@@ -1,5 +1,4 @@
-' The forms whose code waits for the program's common modules (Common, VK) to compile: brought into
-' the test build together with them (see the test project's list).
+' The program's missing forms that rest on its common modules (Common, VK).
 Imports System.Data.SqlClient
 Imports System.IO
 

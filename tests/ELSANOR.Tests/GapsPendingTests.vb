@@ -1,8 +1,7 @@
 Imports System.IO
 Imports ELSANOR
 
-' Tests of the gaps part whose code waits for Common, VK and Frm321P in the program's build (left out of the test
-' build until then, see ELSANOR.Tests.vbproj).
+' The program's own parts that were missing and rest on Common, VK and Frm321P.
 
 ' At start ReadBCCASSET first reads the working folders (ReadTunerPath, table TUNER_PATH): with the database out of
 ' reach it stops with 16 and reads no setting of the file.
