@@ -25,7 +25,7 @@ Partial Public Class FrmSPR_VAL_OPRD_181I
     ''' <summary>
     ''' Проверка документа на нарушения.
     ''' </summary>
-    ''' <returns>результат формы списка нарушений, 0 - нарушения не найдены</returns>
+    ''' <returns>результат формы списка нарушений, 0 - нарушения не найдены, 3 - проверка не выполнена</returns>
     Private Function CheckSPR_VAL_OPRViolations(ByVal sDIRECTION As String, _
                                                 ByVal sPS_ID As String, _
                                                 ByVal sVO_ID As String, _
@@ -520,6 +520,7 @@ Partial Public Class FrmSPR_VAL_OPRD_181I
 
         Catch ex As Exception
             MsgError("Ошибка при выполнении процедуры SPR_VAL_OPR_CHECK_VIOLATIONS." & vbNewLine & ex.ToString, Me.Text)
+            CheckSPR_VAL_OPRViolations = 3
         Finally
             gConString.Close()
         End Try
