@@ -367,8 +367,8 @@ Public Class Frm4512U_ESVT_JOURNAL_KVIT_RECEIVE
                     MsgBox("По заданным условиям отбора данных не найдено.", MsgBoxStyle.Information, Text)
                 End If
             End If
-            ' This must come after FillFieldsCurEM, because setting the label text re-enables the
-            ' delete button through LblImageInDB_TextChanged.
+            ' After FillFieldsCurEM; setting the label text keeps the delete button closed to audit
+            ' users through LblImageInDB_TextChanged too.
             If Current.User.IsAUDIT = True Then
                 btnDelReplyInDB.Enabled = False
 
@@ -753,13 +753,14 @@ Public Class Frm4512U_ESVT_JOURNAL_KVIT_RECEIVE
     End Sub
 
     ''' <summary>
-    ''' The label text alone decides whether view and delete are available. Any code that clears the
-    ''' label therefore disables both buttons, and any code that fills it enables both.
+    ''' The label text decides whether view and delete are available. Any code that clears the
+    ''' label therefore disables both buttons, and any code that fills it enables both, delete only
+    ''' for a user who is not an auditor.
     ''' </summary>
     Private Sub LblImageInDB_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LblImageInDB.TextChanged
         If LblImageInDB.Text.Trim.Length > 0 Then
             btnShowReplyInDB.Enabled = True
-            btnDelReplyInDB.Enabled = True
+            btnDelReplyInDB.Enabled = Not Current.User.IsAUDIT
         Else
             btnShowReplyInDB.Enabled = False
             btnDelReplyInDB.Enabled = False

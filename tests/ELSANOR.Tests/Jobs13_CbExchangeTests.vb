@@ -694,4 +694,40 @@ Public Class Jobs13_CbExchangeTests
         Assert.False(waiting)
     End Sub
 
+    ' 13.4 An auditor moving in the journal of FNS receipts to a message whose receipt is kept (from one without) may
+    ' open the receipt, but not delete it.
+    <Fact>
+    Public Sub EsvtReceipt_AuditorMayNotDeleteTheFnsReceipt()
+        Dim nPs = (New Random().Next(10000000, 99999999)).ToString() & "/1000/0000/1/1"
+        Dim archive = Insert(db.ConnectionString(), "U4512_ESVT_INSERT", "@FILE_ID", "@NUM_F", 1, "@DATE_F", New Date(2026, 12, 10), "@DATE_O", New Date(2026, 12, 10),
+                             "@ARJFILENAME", "AE_" & nPs.Substring(0, 8) & ".ARJ", "@ARJFILEPATH", Path.GetTempPath(), "@PR_KVITOK", "0")
+        For Each h In {9, 10}
+            Insert(db.ConnectionString(), "U4512_ESVT_DETAILS_INSERT", "@NPP_ID", "@BANK_ID", 1, "@FILE_ID", archive, "@N_PC", nPs,
+                   "@D_ES", New Date(2026, 12, 10, h, 0, 0), "@SIZE_ES", 2048, "@ND", h.ToString())
+        Next
+        ' The FNS receipt on the first message, as the reception (Frm4512U_ESVT_KVIT) stores it.
+        Insert(db.ConnectionString(), "U4512_ESVT_DETAILS_UPDATE_KVIT_FNS", "@RC", "@N_PC", nPs, "@SIZE_ES", 2048, "@D_ES", New Date(2026, 12, 10, 9, 0, 0),
+               "@D_REPLY", New Date(2026, 12, 12, 10, 0, 0), "@STATUS_CHECK", 0, "@REPLY_FILENAME", "N_receipt.xml", "@REPLY", Text.Encoding.ASCII.GetBytes("<KVIT/>"),
+               "@OPER", "ФНС", "@TEL_OPER", "1", "@UID", BCCAS.Current.User.UID)
+        Dim buttons As New List(Of String)
+        Dim main = MainWindow()
+        Try
+            AsAuditor(Sub()
+                          Using answers = New ModalAnswers().Answer(Of Frm4512U_ESVT_JOURNAL_KVIT_RECEIVE)(
+                              Sub(f)
+                                  Dim rows = DsRows(f)
+                                  For Each h In {10, 9}
+                                      f.GridDoc.CurrentRowIndex = rows.FindIndex(Function(r) r("N_PC").ToString() = nPs AndAlso CDate(r("D_ES")).Hour = h)
+                                  Next
+                                  buttons.Add(f.btnShowReplyInDB.Enabled & "|" & f.btnDelReplyInDB.Enabled)
+                              End Sub)
+                              Run(main, "mnuESVT_Journal_Kvit_Click")
+                          End Using
+                      End Sub)
+        Finally
+            CloseMainWindow()
+        End Try
+        Assert.Equal({"True|False"}, buttons)
+    End Sub
+
 End Class
