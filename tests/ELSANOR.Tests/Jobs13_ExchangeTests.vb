@@ -174,4 +174,30 @@ Public Class Jobs13_ExchangeTests
         End Try
     End Sub
 
+    ' 14.8 An auditor applying a filter that lists a receipt gets the list, but not «Выгрузить» (closed to him at load).
+    <Fact>
+    Public Sub StatReceiptList_AuditorMayNotUnload()
+        Dim name = "KVIT_" & Guid.NewGuid().ToString("N").Substring(0, 8) & ".xml"
+        Dim received = Insert(db.ConnectionString(), "STAT_ARJ_FTS_DETAILS_INSERT", "@STAT_ARJ_FTS_DETAILS_ID", "@NFILE_ESSF", "ESSF_" & name,
+                              "@N_ESSF", "1", "@D_ESSF", Date.Today, "@REZ_ESSF", "1", "@UID", BCCAS.Current.User.UID)
+        Rows(db.ConnectionString(), "STAT_ARJ_FTS_DETAILS_UPDATE", "@STAT_ARJ_FTS_DETAILS_ID", received, "@KVIT_FILEPATH", Path.Combine(Path.GetTempPath(), name),
+             "@KVIT_FILENAME", name, "@KVIT", Text.Encoding.ASCII.GetBytes("<KVIT/>"))
+        Dim shown As String = Nothing
+        Dim main = MainWindow()
+        Try
+            AsAuditor(Sub()
+                          Using answers = New ModalAnswers().Answer(Of FrmSTAT_KVIT_UNLOAD)(
+                              Sub(f)
+                                  f.btnFiltr.PerformClick()
+                                  shown = f.gridES.Rows.Cast(Of DataGridViewRow).Any(Function(r) CStr(r.Cells("KVIT_FILENAME").FormattedValue) = name) & "|" & f.btnRun.Enabled
+                              End Sub)
+                              Run(main, "MnuSTAT_KVIT_UNLOAD_Click")
+                          End Using
+                      End Sub)
+        Finally
+            CloseMainWindow()
+        End Try
+        Assert.Equal("True|False", shown)
+    End Sub
+
 End Class
