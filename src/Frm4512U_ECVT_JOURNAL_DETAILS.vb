@@ -1059,10 +1059,10 @@ Public Class Frm4512U_ECVT_JOURNAL_DETAILS
     End Sub
 
     Private Sub LblImageInDB_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LblImageInDB.TextChanged
-        ' The label text is the only switch for these two buttons.
+        ' The label text is the only switch for these two buttons; audit users never get delete.
         If (LblImageInDB.Text.Trim.Length > 0) Then
             btnShowReplyInDB.Enabled = True
-            btnDelReplyInDB.Enabled = True
+            btnDelReplyInDB.Enabled = Not BCCAS.Current.User.IsAUDIT
         Else
             btnShowReplyInDB.Enabled = False
             btnDelReplyInDB.Enabled = False

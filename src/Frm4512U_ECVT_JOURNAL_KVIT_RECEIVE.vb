@@ -721,10 +721,10 @@ Public Class Frm4512U_ECVT_JOURNAL_KVIT_RECEIVE
     '=======================================================================================================================================
     Private Sub LblImageInDB_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles LblImageInDB.TextChanged
         ' The label text is the only signal of whether the current row has a receipt, and both
-        ' buttons follow it.
+        ' buttons follow it (delete only for users other than audit users).
         If LblImageInDB.Text.Trim.Length > 0 Then
             btnShowReplyInDB.Enabled = True
-            btnDelReplyInDB.Enabled = True
+            btnDelReplyInDB.Enabled = Not Current.User.IsAUDIT
         Else
             btnShowReplyInDB.Enabled = False
             btnDelReplyInDB.Enabled = False

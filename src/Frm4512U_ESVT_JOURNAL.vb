@@ -394,8 +394,8 @@ Public Class Frm4512U_ESVT_JOURNAL
                 End If
             End If
 
-            ' Must stay after FillFieldsCurFile. Setting LblImageInDB.Text there re-enables
-            ' btnDelReplyInDB through its TextChanged handler, and this block turns it off again.
+            ' After FillFieldsCurFile; setting LblImageInDB.Text there keeps btnDelReplyInDB closed to
+            ' audit users through its TextChanged handler too.
             If BCCAS.Current.User.IsAUDIT Then
                 btnDelReplyInDB.Enabled = False
                 btnDel.Enabled = False
@@ -1129,7 +1129,7 @@ Public Class Frm4512U_ESVT_JOURNAL
     Private Sub LblImageInDB_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles LblImageInDB.TextChanged
         If LblImageInDB.Text.Trim.Length > 0 Then
             btnShowReplyInDB.Enabled = True
-            btnDelReplyInDB.Enabled = True
+            btnDelReplyInDB.Enabled = Not BCCAS.Current.User.IsAUDIT
         Else
             btnShowReplyInDB.Enabled = False
             btnDelReplyInDB.Enabled = False

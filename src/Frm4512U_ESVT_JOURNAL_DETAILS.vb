@@ -1013,10 +1013,10 @@ Public Class Frm4512U_ESVT_JOURNAL_DETAILS
         ' задание доступности кнопок - при наличии файла квитанции
         If LblImageInDB.Text.Trim.Length > 0 Then
             ' The label text doubles as the flag for the stored-receipt buttons. Any text enables
-            ' view and delete, and empty text disables them, so ClearFieldsCurEM and
+            ' view and delete (delete only for users other than audit users), and empty text disables them, so ClearFieldsCurEM and
             ' FillFieldsCurEM drive these buttons through it.
             btnShowReplyInDB.Enabled = True
-            btnDelReplyInDB.Enabled = True
+            btnDelReplyInDB.Enabled = Not BCCAS.Current.User.IsAUDIT
         Else
             btnShowReplyInDB.Enabled = False
             btnDelReplyInDB.Enabled = False
