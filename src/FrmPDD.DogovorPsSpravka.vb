@@ -14,6 +14,7 @@ Partial Public Class FrmPDD
         Dim ret As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(query)
         If ret.Status <> BCCAS.Security.ExecuteCommandStatus.Ok Then
             BCCAS.Message.Error("Ошибка чтения информации Третьих лиц.", ret.Error, "Третьи лица")
+            Exit Sub
         End If
         Dim row As DataRow = ret.DT.NewRow
         row("THIRD_PARTY_ID") = -1

@@ -73,6 +73,34 @@ Public Class Jobs09_ConfirmingDocumentsTests
         End Using
     End Sub
 
+    ' 9.1 A third party added from the PD card while the database is lost right after its saving: the card reports that
+    ' the list of third parties was not read, and goes on.
+    <Fact>
+    Public Sub AddConfirmingDocument_ThirdPartiesNotReadAfterAddingOne_IsReported()
+        Using jobs As New DocumentJobs(db)
+            Dim frm = jobs.Open(Of FrmMDI_PD)(MDI.MDIForm.PD)
+            Dim server As String = Environment.GetEnvironmentVariable("BCCAS_SERVER")
+            Dim texts As List(Of String)
+            Try
+                Using answers As New ModalAnswers()
+                    answers.Answer(Of FrmEDIT_THIRD_PARTY)(
+                        Sub(f)
+                            f.tbNAME.Text = "Payer Corp"
+                            f.cmbKODS.SelectedIndex = f.cmbKODS.FindStringExact("156")
+                            f.btnSave.PerformClick()
+                            Environment.SetEnvironmentVariable("BCCAS_SERVER", "127.0.0.1,1")
+                        End Sub)
+                    answers.Answer(Of FrmPDD)(Sub(d) DocumentJobs.Handler(d, "btnAddThirdParty_Click", d, EventArgs.Empty))
+                    texts = answers.Texts
+                    frm.Add()
+                End Using
+            Finally
+                Environment.SetEnvironmentVariable("BCCAS_SERVER", server)
+            End Try
+            Assert.True(texts.Any(Function(t) t.Contains("Ошибка чтения информации Третьих лиц.")), String.Join(" | ", texts))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub BrowseCertificates_ListsCertificatesAndTheDocumentsOfTheCurrentOne() ' 9.2, 9.4, 9.7 (one row per certificate, its count of PD and their sum)
         Using jobs As New DocumentJobs(db)
