@@ -498,6 +498,11 @@ Partial Public Class FrmPDD
                     ' Any non-null KOR value counts as checked.
                     chkKOR_SPR.Checked = Not IsDBNull(DT_SPR_CONFIRM_HEADER.Rows(0)("KOR"))
                     tbN_KOR_SPR.Text = DT_SPR_CONFIRM_HEADER.Rows(0)("N_KOR").ToString
+                Else
+                    gbKOR_SPR.Visible = False
+                    PR_KOR_SPR_Visible = False
+                    chkKOR_SPR.Checked = False
+                    tbN_KOR_SPR.Text = ""
                 End If
 
                 ' Once a certificate is loaded, the passport and PRIZ_138 are locked so the
