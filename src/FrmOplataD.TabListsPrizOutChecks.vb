@@ -113,6 +113,7 @@ Partial Public Class FrmOplataD
         Dim ret As BCCAS.Security.ExecuteQueryInfo = BCCAS.Security.Sql.ExecuteQuery(sqlCmd)
         If ret.Status <> BCCAS.Security.ExecuteCommandStatus.Completed Then
             BCCAS.Message.Error("Ошибка чтения информации Третьих лиц.", ret.Error, "Третьи лица")
+            Exit Sub
         End If
 
         Dim row As DataRow = ret.DT.NewRow()
