@@ -403,6 +403,8 @@ Partial Public Class FrmUVED_ALL_173_19_1_SROK
         btnTunerTemplate.Enabled = False
         btnRestoreTemplate.Enabled = False
         gPathTemplate = ""
+        ' While the box has focus the text may be a partial path, so the check waits for Validated.
+        If sender IsNot Nothing AndAlso TxtTemplatePath.Focused Then Exit Sub
         If TxtTemplatePath.Text.Trim.Length > 0 Then
             If Directory.Exists(TxtTemplatePath.Text.Trim) = True Then
                 Dim Err_Message As String = "Ошибка записи информации в файл " & vbCrLf & gBCCASSETFileName
@@ -439,6 +441,10 @@ Partial Public Class FrmUVED_ALL_173_19_1_SROK
             End If
         End If
 
+    End Sub
+
+    Private Sub TxtTemplatePath_Validated(ByVal sender As Object, ByVal e As EventArgs) Handles TxtTemplatePath.Validated
+        TxtTemplatePath_TextChanged(Nothing, EventArgs.Empty)
     End Sub
 
     Private Sub TxtFilePath_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles TxtFilePath.TextChanged

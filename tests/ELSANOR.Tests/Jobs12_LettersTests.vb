@@ -226,6 +226,38 @@ Public Class Jobs12_LettersTests
         Assert.Contains("|Сумма нарушения|26030014/1481/0000/1/1|", Letter(Of FrmUVED_ALL_173_19_1_SROK)("ООО «Баланс» 2"))
     End Sub
 
+    ' 12.22: the templates folder typed letter by letter into its box is taken when the box is left; the prefix naming its
+    ' parent folder on the way gets no template copied into it.
+    <Fact>
+    Public Sub SrokNotices_TemplateFolderTypedIsTakenWhenTheBoxIsLeft()
+        Dim parent = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "tpl_" & Guid.NewGuid().ToString("N"))).FullName
+        Dim folder = Directory.CreateDirectory(Path.Combine(parent, "tpl")).FullName
+        Dim keptTemp = gPathTemp
+        gPathTemp = parent
+        Try
+            Using answers As New ModalAnswers()
+                answers.Answer(Of FrmUVED_ALL_173_19_1_SROK)(
+                    Sub(f)
+                        f.TxtTemplatePath.Focus()
+                        For i = parent.Length To folder.Length
+                            f.TxtTemplatePath.Text = folder.Substring(0, i)
+                        Next
+                        f.TxtFilePath.Focus()
+                        Assert.True(f.btnTunerTemplate.Enabled)
+                        f.TxtTemplatePath.Text = BCCAS.Configuration.StartupPath
+                    End Sub)
+                Using frm As New FrmUVED_ALL_173_19_1_SROK
+                    frm.ShowDialog()
+                End Using
+            End Using
+            Assert.False(File.Exists(Path.Combine(parent, "TEMPLATE_UVED_ALL_173_19_1_SROK_181I.DOC")))
+            Assert.True(File.Exists(Path.Combine(folder, "TEMPLATE_UVED_ALL_173_19_1_SROK_181I.DOC")))
+        Finally
+            gPathTemp = keptTemp
+            Directory.Delete(parent, True)
+        End Try
+    End Sub
+
     ' 12.19, 12.20 Уведомления о ДТ / о статистических формах, поступивших из ФТС России: with the clients' DT and forms
     ' received as the FTS loaders (FrmGTD_ES, FrmSTAT_ES) store them, the windows list the clients (by their DT / forms) and
     ' make the chosen client's notice of its DT / form, with the day it was loaded («Дата загрузки»). The second client's DT
