@@ -13,7 +13,7 @@ Public Class FrmXmlDoc_1216_KVITOK
     ''' Путь к каталогу с запросом, полученным из ДФМиВК (последний успешно использованный)
     ''' </summary>
     ''' <remarks></remarks>
-    Private gPathZaprosFromDFMVK As String = ""
+    Private gPathZaprosFromDFMVK As String = GetPrivateIni("PATHWORKDIR", "PathZaprosFromDFMVK", gBCCASSETFileName)
 
     ''' <summary>
     ''' Конструктор формы

@@ -433,6 +433,26 @@ Public Class Jobs16_AcceptUkTests
         Assert.Equal({"Не принят", "Обработан"}, archives.Select(Function(a) statuses(a.Name & " after")).ToArray())
     End Sub
 
+    ' 16.10 «Приём ЭС / заключений» opens on the folder of the last acceptance run, as the run stored it, and scans it
+    ' without a warning.
+    <Fact>
+    Public Sub ReceiptsWindow_OpensOnTheFolderOfTheLastAcceptance()
+        Dim kvitDir = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "dfmvkk_" & Guid.NewGuid().ToString("N"))).FullName
+        Dim shown = ""
+        Try
+            BCCAS.Inifile.Write("PATHWORKDIR", "PathZaprosFromDFMVK", kvitDir)
+            Using answers = New ModalAnswers().Answer(Of FrmXmlDoc_1216_KVITOK)(Sub(k) shown = k.tbFolderKVIT.Text)
+                Using frm As New FrmXmlDoc_1216_KVITOK
+                    frm.ShowDialog()
+                End Using
+                Assert.Empty(answers.Texts)
+            End Using
+        Finally
+            IO.Directory.Delete(kvitDir, True)
+        End Try
+        Assert.Equal(kvitDir, shown)
+    End Sub
+
     ''' <summary>An electronic VBK of a contract (181-И) as the Bank of Russia sends it: the UK, its resident, its
     ''' counterparty and contract, registered at bank 2222/0000 and deregistered there on 01.12.2026 (6.1.1).</summary>
     Private Shared Function VbkFile(folder As String, nPS As String, Optional resident As String = "ООО «Экспорт»") As String
