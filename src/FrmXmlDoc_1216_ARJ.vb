@@ -14,11 +14,11 @@ Public Class FrmXmlDoc_1216_ARJ
 #Region " Переменные уровня класса "
 
     ' Путь к каталогу с запросами
-    Private gPathZaprosToDFMVK_ARJ As String = ""
+    Private gPathZaprosToDFMVK_ARJ As String = GetPrivateIni("PATHWORKDIR", "PathZaprosToDFMVK_ARJ", BCCAS.Configuration.GetFile(BCCAS.Configuration.Type.Local))
     ''' <summary>
-    ''' Field initializers leave both paths empty; they are assigned only after a successful build.
+    ''' Both paths start as stored by the last successful build, which assigns and stores them.
     ''' </summary>
-    Private gPathZaprosToDFMVK_VBK As String = ""
+    Private gPathZaprosToDFMVK_VBK As String = GetPrivateIni("PATHWORKDIR", "PathZaprosToDFMVK_VBK", BCCAS.Configuration.GetFile(BCCAS.Configuration.Type.Local))
     ' Набор данных с доверенными лицами уполномоченного банка
     Private ReadOnly _dsUpolnomB As New DataSet
     ''' <summary>
@@ -43,8 +43,8 @@ Public Class FrmXmlDoc_1216_ARJ
         tbNUM_ARJ.Text = GetNextFreeNUM_ARJ()
         tbNameARJ.Text = GetARJFileName()
 
-        ' Both path fields are still "" here, so the folder boxes start empty and the first scan
-        ' warns about the missing request folder.
+        ' Both path fields hold the folders of the last successful build here (empty before the first
+        ' one, and the first scan then warns about the missing request folder).
         tbFolderARJ.Text = gPathZaprosToDFMVK_ARJ.TrimEnd("\"c, " "c)
         tbFolderZAPROS.Text = gPathZaprosToDFMVK_VBK.TrimEnd("\"c, " "c)
         'Заполнение справочника доверенных лиц уполномоченного банка
