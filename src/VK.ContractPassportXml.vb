@@ -228,6 +228,7 @@ Partial Module VK
           GoTo ERR_EXIT
         Case -32
           P364_Make_PS_XML = -330
+          GoTo ERR_EXIT
       End Select
 
       '--------------+++
