@@ -85,10 +85,18 @@ Public Class Frm664_PeriodTuner
 
     ''' <summary>
     ''' Saving replaces the whole period: every stored row for this bank and period is deleted
-    ''' first, then each grid row is inserted separately.
+    ''' first, then each grid row is inserted separately, all in one transaction. A failure rolls
+    ''' the whole save back and keeps the grid's edits unsaved.
     ''' </summary>
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         Dim sCmd As SqlClient.SqlCommand = BCCAS.Current.Sql.NewSqlCommand("dbo.F664_PERIOD_TUNER_DELETE_ALL", CommandType.StoredProcedure)
+        Try
+            sCmd.Connection.Open() : sCmd.Transaction = sCmd.Connection.BeginTransaction()
+        Catch ex As Exception
+            sCmd.Connection.Close()
+            BCCAS.Message.Error("Ошибка при добавлении информации в базу данных.", ex, "")
+            Return
+        End Try
         With sCmd.Parameters
             .AddWithValue("@BANK_ID", BCCAS.Current.Bank.ID)
             .AddWithValue("@D_BEG", _D_BEG)
@@ -97,16 +105,19 @@ Public Class Frm664_PeriodTuner
         End With
         Dim info As ExecuteInfo = Sql.ExecuteCommand(sCmd)
         If info.Status Then
+            sCmd.Transaction.Rollback() : sCmd.Connection.Close()
             BCCAS.Message.Error("Ошибка при добавлении информации в базу данных.", info.Error, "")
             Return
         ElseIf info.ReturnValue Then
+            sCmd.Transaction.Rollback() : sCmd.Connection.Close()
             BCCAS.Message.Error("Ошибка при добавлении информации в базу данных.", sCmd.Parameters("@ERR_MSG").Value.ToString, Me.Text)
             Return
         End If
 
         Dim i As Integer = 0
 
-        sCmd = BCCAS.Current.Sql.NewSqlCommand("dbo.F664_PERIOD_TUNER_INSERT", CommandType.StoredProcedure)
+        ' The same command, and with it the transaction, carries the inserts.
+        sCmd.CommandText = "dbo.F664_PERIOD_TUNER_INSERT"
         For Each row As DataGridViewRow In gridInfo.Rows
             ' One command object is reused for every row, so its parameters are cleared on each
             ' pass.
@@ -123,20 +134,24 @@ Public Class Frm664_PeriodTuner
                 .Add("@ERR_MSG", SqlDbType.VarChar, 1000).Direction = ParameterDirection.Output
             End With
             info = Sql.ExecuteCommand(sCmd)
-            ' A failing row is reported and skipped; the remaining rows are still inserted.
+            ' A failing row is reported and rolls the whole save back; the stored period stays as
+            ' it was, and the grid keeps the edits with isSave still set.
             If info.Status Then
+                sCmd.Transaction.Rollback() : sCmd.Connection.Close()
                 BCCAS.Message.Error("Ошибка при добавлении информации в базу данных.", info.Error, "")
-                Continue For
+                Return
             ElseIf info.ReturnValue Then
+                sCmd.Transaction.Rollback() : sCmd.Connection.Close()
                 BCCAS.Message.Error("Ошибка при добавлении информации в базу данных.", sCmd.Parameters("@ERR_MSG").Value.ToString, Me.Text)
-                Continue For
+                Return
             End If
 
             i += 1
         Next
+        sCmd.Transaction.Commit() : sCmd.Connection.Close()
 
-        ' Confirms when at least one row went in, or when the grid was empty and the delete alone
-        ' was the save. For example, three rows that all fail give i = 0 and no message.
+        ' Confirms when every row went in, or when the grid was empty and the delete alone was the
+        ' save.
         If i > 0 Or gridInfo.Rows.Count = 0 Then BCCAS.Message.Information("Информация сохранена в базе данных.", "")
 
         isSave = False
