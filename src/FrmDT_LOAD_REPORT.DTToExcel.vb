@@ -439,8 +439,9 @@ Partial Public Class FrmDT_LOAD_REPORT
 
 
 		' The whole block is written in one COM call, which is much faster than writing cell by
-		' cell. For example, 10 rows fill A4:Y13.
-		objSheet.Range("A" & line.ToString).Resize(dt_read.Rows.Count, 25).Value = DataArr
+		' cell. For example, 10 rows fill A4:Y13. An empty view writes nothing, as Excel refuses a
+		' Resize to zero rows.
+		If dt_read.Rows.Count > 0 Then objSheet.Range("A" & line.ToString).Resize(dt_read.Rows.Count, 25).Value = DataArr
 
 		' The title goes into B1.
 		With objSheet.Rows(1).Cells(2)
