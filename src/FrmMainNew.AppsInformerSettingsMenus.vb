@@ -215,10 +215,10 @@ Partial Public Class FrmMainNew
     Private Sub OpenVKApp(appExeFileName As String, appName As String)
         Try
             Cursor.Current = Cursors.WaitCursor
-            ' Wait is False, so the call returns at once and the new process runs on its own. The
-            ' arguments from Current.User are appended after the exe name. Failures to start come
-            ' back as exceptions and are shown with appName.
-            Shell(gAppBCCASPath & "\" & appExeFileName & ".exe " & Current.User.MakeCommandLineArgs(), AppWinStyle.NormalFocus, False, -1)
+            ' The call returns at once and the new process runs on its own. The arguments from
+            ' Current.User are passed apart from the exe's path, which may hold spaces. Failures to
+            ' start come back as exceptions and are shown with appName.
+            Process.Start(gAppBCCASPath & "\" & appExeFileName & ".exe", Current.User.MakeCommandLineArgs())
         Catch ex As Exception
             Cursor.Current = Cursors.Default
             Message.Error("Ошибка при запуске приложения """ & appName & """.", ex, "")
