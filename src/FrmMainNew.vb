@@ -189,6 +189,12 @@ Partial Public Class FrmMainNew
                     oFrm = New FrmMDI_SPD()
                 Case MDIForm.GraficFiles
                     oFrm = New FrmMDI_GRAFIC_FILES()
+                Case MDIForm.ZarubezhScheta
+                    ' The foreign accounts list is a dialog (no IMDI list window), shown as its
+                    ' menu item shows it.
+                    Dim ZarSchet As New FrmZARUBEZH_SCHET
+                    ZarSchet.ShowDialog()
+                    Exit Sub
             End Select
             oFrm.MdiParent = Me
         End If

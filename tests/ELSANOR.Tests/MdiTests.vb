@@ -71,4 +71,19 @@ Public Class MdiTests
         End Try
     End Sub
 
+    ' The foreign accounts window asked for by its type opens as its menu item opens it.
+    <Fact>
+    Public Sub ForeignAccountsWindow_IsOpenedByItsType()
+        Dim shown = False
+        ShowMain(MainWindow())
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmZARUBEZH_SCHET)(Sub(f) shown = True)
+                FFrmMain.OpenMDIForm(MDI.MDIForm.ZarubezhScheta)
+            End Using
+        Finally
+            CloseMainWindow()
+        End Try
+        Assert.True(shown)
+    End Sub
+
 End Class
