@@ -119,6 +119,15 @@ Public Class FrmTSGridsTuning
                               FrmDOGOVOR_Credit.tsGridOPLATA, FrmDOGOVOR_Credit.tsGridOPLATAColumnsCount, gGridFrmDOGOVOR_OPLATA, gGridFrmDOGOVOR_OPLATA_Flag_User)
                 flag_Success = True
 
+            Case "Frm665CalcAmountPrevMonth".ToUpper
+
+                ' No window keeps a table style of this journal's grid to rebuild here; the layout
+                ' is taken where gGridF665_FIX is next built into one.
+                MakeLstBsDefault(gGridF665_FIX)
+                SaveTSDefaultTuning(gGridF665_FIX)
+                gGridF665_FIX_Flag_User = True
+                flag_Success = True
+
             Case "Frm664CalcAmountPrevMonth".ToUpper
 
                 MakeLstBsDefault(gGridF664_FIX)
@@ -649,6 +658,13 @@ Public Class FrmTSGridsTuning
                 gGridFrmDOGOVOR_OPLATA_Flag_User = True
                 SetTSForGrids("FrmDOGOVOR_OPLATA", "OPLATA", _
                               FrmDOGOVOR_Credit.tsGridOPLATA, FrmDOGOVOR_Credit.tsGridOPLATAColumnsCount, gGridFrmDOGOVOR_OPLATA, gGridFrmDOGOVOR_OPLATA_Flag_User)
+                flag_Success = True
+
+            Case "Frm665CalcAmountPrevMonth".ToUpper
+
+                ' As in FillLstBsDefaultAndSave, there is no table style of this grid to rebuild.
+                SaveTSUserTuning(gGridF665_FIX)
+                gGridF665_FIX_Flag_User = True
                 flag_Success = True
 
             Case "Frm664CalcAmountPrevMonth".ToUpper

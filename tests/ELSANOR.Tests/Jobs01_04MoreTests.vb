@@ -349,6 +349,33 @@ Public Class Jobs01_04MoreTests
         End Using
     End Sub
 
+    ' 4.8 The same dialog for the 0409665 fixation journal: «Применить» keeps a hidden column hidden in the user layout,
+    ' «По умолчанию» brings the default back.
+    <Fact>
+    Public Sub GridLayout_ForThe665FixationJournal()
+        ReadBCCASSET()
+        Dim hidden As String = Nothing, widthAfter As Integer = -1, restored As Integer = -1
+        Using answers = New ModalAnswers().
+            Answer(Of FrmTSGridsTuning)(
+                Sub(f)
+                    f.LstBVisible.SelectedIndex = 0
+                    hidden = CStr(f.CBVisible.Items(0))
+                    f.btnLeft.PerformClick()
+                    f.btnSave.PerformClick()
+                    widthAfter = gGridF665_FIX.Single(Function(g) g.MappingName = hidden).Width_User
+                    f.btnDefault.PerformClick()
+                    restored = gGridF665_FIX.Single(Function(g) g.MappingName = hidden).Width_User
+                End Sub)
+            Dim frm As New FrmTSGridsTuning()
+            frm.Tag = "Frm665CalcAmountPrevMonth"
+            frm.ShowDialog()
+            Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("Ошибка"))
+        End Using
+        Assert.NotNull(hidden)
+        Assert.Equal(0, widthAfter)
+        Assert.True(restored > 0)
+    End Sub
+
     ' 4.5 Context menu of a list: «Копировать «…»» offered over a cell puts that cell's value on the clipboard.
     <Fact>
     Public Sub CopyValue_PutsTheCellOnTheClipboard()
