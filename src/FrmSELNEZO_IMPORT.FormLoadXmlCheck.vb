@@ -99,7 +99,7 @@ Partial Public Class FrmSELNEZO_IMPORT
             End If
 
             ' Both ticked-type modes walk the ticked types in a fixed order: contracts, then ПД
-            ' certificates, then ВО certificates.
+            ' certificates, then ВО certificates, then ПВРФ certificates.
             If RadioBtn_AllChecked.Checked = True Or RadioBtn_AllCheckedSelected.Checked = True Then
                 If ChkPS.Checked = True Then
                     ForceToPS()
@@ -109,6 +109,9 @@ Partial Public Class FrmSELNEZO_IMPORT
                 End If
                 If ChkSPR_VAL_OPR.Checked = True Then
                     ForceToSPR_VAL_OPER()
+                End If
+                If ChkSPR_RUB.Checked = True Then
+                    ForceToSPR_RUB()
                 End If
             End If
             ' In this mode only the document type currently shown in the grid is imported, limited
@@ -121,6 +124,8 @@ Partial Public Class FrmSELNEZO_IMPORT
                         ForceToSPR_CONFIRM()
                     Case "U_SPR_VAL_OPR_ALL"
                         ForceToSPR_VAL_OPER()
+                    Case "U_SPR_RUB_ALL"
+                        ForceToSPR_RUB()
                 End Select
             End If
 

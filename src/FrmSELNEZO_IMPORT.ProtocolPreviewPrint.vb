@@ -478,6 +478,10 @@ Partial Public Class FrmSELNEZO_IMPORT
         If chkPrintToFile.Checked = True Then PrintToFile_SPR_VAL_OPR()
     End Sub
 
+    Private Sub ForceToSPR_RUB()
+        If chkLoad.Checked = True Then Load_SPR_RUB()
+    End Sub
+
     Private Sub PrintToPrinter_UK()
         Dim i As Integer
         i = 0

@@ -52,6 +52,13 @@ Partial Public Class FrmSELNEZO_IMPORT
         Load_Spr("U_SPR_VAL_OPR_ALL", "SPR_VAL_OPR_LOAD_SELNEZO", "Приём справок о валютных операциях:", "Справка о ВО")
     End Sub
 
+    ''' <summary>
+    ''' Приём справок о поступлении валюты РФ, выбранных в таблице U_SPR_RUB_ALL: каждая строка справки из U_SPR_RUB.
+    ''' </summary>
+    Private Sub Load_SPR_RUB()
+        Load_Spr("U_SPR_RUB_ALL", "SPR_RUB_LOAD_SELNEZO", "Приём справок о поступлении валюты РФ:", "Справка о ПВРФ")
+    End Sub
+
     Private Sub Load_Spr(ByVal sTable As String, ByVal sProc As String, ByVal sHeader As String, ByVal sDoc As String)
         Dim i As Integer
         Dim intALL As Integer = 0

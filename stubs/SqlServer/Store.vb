@@ -123,8 +123,8 @@ Public Class SqlStore
             ' A UK's change received from the client bank (PS_MOD_LOAD_SELNEZO) is kept among the UK's changes, as the UK card keeps its own.
             If name = "PS_MOD_LOAD_SELNEZO" Then name = "UK_MOD_INSERT"
             ' A UK received from the client bank (PS_LOAD_SELNEZO) answers the PS_ID of the client's UK of its number (FindLoaded);
-            ' a PD or currency operation received (SPR_CONFIRM_LOAD_SELNEZO, SPR_VAL_OPR_LOAD_SELNEZO) is kept as the client's under
-            ' the UK of its PS__N_PS (an operation's none when empty), as SPR_CONFIRM_INSERT and SPR_VAL_OPR_INSERT keep theirs, with
+            ' a PD, currency operation or ПВРФ certificate received (SPR_CONFIRM_LOAD_SELNEZO, SPR_VAL_OPR_LOAD_SELNEZO, SPR_RUB_LOAD_SELNEZO) is kept as the client's under
+            ' the UK of its PS__N_PS (an operation's none when empty), as SPR_CONFIRM_INSERT, SPR_VAL_OPR_INSERT and SPR_RUB_INSERT keep theirs, with
             ' the client programme's certificate id and row (ClientNumbers). A UK number the client does not hold (PS_ID 0; a PD's
             ' empty one too: a PD is kept per UK) is not taken: RC 10. The UK received
             ' changes only the load date (D_LOAD) of the client's UK (procedures.tsv: PS by PS_ID): the UK's data stays the bank's.

@@ -311,6 +311,64 @@ Public Class Jobs15_ClientExchangeTests
         Assert.Equal({"10702010/010124/0000001", "10702010/010124/0000003"}, listed)
     End Sub
 
+    ' 15.2 with «Справки о ПВРФ» alone: ticked, each certificate of receipts of RF currency in the file (U_SPR_RUB_ALL, its
+    ' rows U_SPR_RUB) is received as the other certificates are, each row kept as the client's; its list shown and a
+    ' certificate marked there, «текущий список» receives that one.
+    <Fact>
+    Public Sub ReceiveFromClient_TakesTheRubCertificates()
+        Dim inn = "77" & New Random().Next(10000000, 99999999)
+        Dim client = Insert(db.ConnectionString(), "RESIDENTS_INSERT", "@RESIDENT_ID", "@TYPE", "U", "@NAMER", "ООО «Участник ВЭД»", "@NAMER_FOR_LIST", "ООО «Участник ВЭД»", "@INN", inn)
+        Dim main = MainWindow()
+        Dim xml = Path.Combine(Path.GetTempPath(), "client_" & Guid.NewGuid().ToString("N") & ".oub")
+        Dim sent As New DataSet("SELNEZO") With {.Namespace = gBankRegNumber & inn}
+        For Each c In {"U_SPR_RUB_ALL:SELECT_FLAG,SPR_ID,NPP_COUNT", "U_SPR_RUB:SELECT_FLAG,SPR_ID,NPP,KODOP,SUM_RUB"}
+            Dim table = sent.Tables.Add(c.Split(":"c)(0))
+            For Each col In c.Split(":"c)(1).Split(","c)
+                table.Columns.Add(col, If(col = "SELECT_FLAG", GetType(Boolean), If(col = "SUM_RUB", GetType(Decimal), GetType(String))))
+            Next
+        Next
+        sent.Tables("U_SPR_RUB_ALL").Rows.Add(False, "31", "1")
+        sent.Tables("U_SPR_RUB_ALL").Rows.Add(False, "32", "1")
+        sent.Tables("U_SPR_RUB").Rows.Add(False, "31", "1", "10100", 1500D)
+        sent.Tables("U_SPR_RUB").Rows.Add(False, "32", "1", "10100", 700D)
+        sent.WriteXml(xml)
+        sent.WriteXmlSchema(xml & ".s")
+        Dim protocols = gPathProtokol, taken As New List(Of String)
+        gPathProtokol = Path.GetTempPath()
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmSELNEZO_IMPORT)(
+                Sub(f)
+                    f.tbNameXmlFile.Text = xml
+                    Run(f, "CheckXmlFile")
+                    f.chkLoad.Checked = True
+                    f.ChkSPR_RUB.Checked = True
+                    For Each current In {False, True}
+                        If current Then
+                            Run(f, "btnShowSPR_RUB_Click", f, EventArgs.Empty)
+                            f.GridDoc.Item(1, 0) = True
+                            f.RadioBtn_AllSelected.Checked = True
+                        End If
+                        ' The protocol the program opens in notepad: notepad closed, its certificates' lines read, deleted.
+                        Dim notepads = Running("notepad.exe")
+                        Run(f, "btnLoad_Click", f, EventArgs.Empty)
+                        Dim opened = Started("notepad.exe", notepads).Last()
+                        taken.Add(String.Join(" ", File.ReadAllLines(opened, Text.Encoding.Default).Where(Function(l) l.StartsWith("Справка о ПВРФ"))))
+                        File.Delete(opened)
+                    Next
+                End Sub)
+                Run(main, "mnuImportFromClient_Click")
+                Assert.Equal(2, answers.Texts.Where(Function(t) t.Contains("завершены")).Count())
+            End Using
+        Finally
+            CloseMainWindow()
+            gPathProtokol = protocols
+            File.Delete(xml)
+            File.Delete(xml & ".s")
+        End Try
+        Assert.Equal({"Справка о ПВРФ ID 31 - принята Справка о ПВРФ ID 32 - принята", "Справка о ПВРФ ID 32 - принята"}, taken)
+        Assert.Equal(3, Rows(db.ConnectionString(), "SPR_RUB_SELECT_308P", "@RESIDENT_ID", client).Rows.Count)
+    End Sub
+
     ' 15.3 Обмен с ВК УВЭД → Что такое ВК УВЭД ?: the description beside the programme is handed to the system's
     ' viewer (here no program opens .doc files, so the «Открыть с помощью» choice follows); without it the user is
     ' told which file is missing.
