@@ -19,27 +19,37 @@ Partial Module IMPORT_EXPORT_DATA
             ' сохраняем в БД Паспорт сделки
             '---------------------------------------------------------------------------------------
             arDS = New DataSet
+            da_OPLATA = New SqlClient.SqlDataAdapter("", Common.gConString)
 
             strSql = "EXECUTE PS_UPDATE"
-            strSql += " @BANK_ID" & vbTab & "        = " & Common.gBANK_ID.ToString & ", "            ' Код банка - участника системы
-            strSql += " @RESIDENT_ID      = " & intRESIDENT_ID.ToString & ", "               ' Код резидента, который создал запись
-            strSql += " @PARTNER_ID       = " & intPARTNER_ID.ToString & ", "                ' Код резидента-партнёра, для которого создаётся запись
-            strSql += " @UID" & vbTab & vbTab & vbTab & "    = " & BCCAS.Current.User.UID.ToString & ", "             ' Код Пользователя, который загрузил Паспорт - из Справочника пользователей
-            strSql += " @PS_ID            = " & IIf(intPS_ID <= 0, "NULL", intPS_ID.ToString) & ", "     ' NULL (если <= 0) или intPS_ID
-            strSql += " @D_LOAD           = " & Common.FormatDateForSQL3(Format(Date.Now, "dd.MM.yyyy HH:mm:ss")) & ", "      ' Дата загрузки ПС в БД
-            strSql += " @D_PRED_PEREOF    = " & IIf(sD_PRED_OFORM_PEREOFORM_FROM_XML.Trim.Length = 0, Common.FormatDateForSQL(sD_PRED_BANK_PS), sD_PRED_OFORM_PEREOFORM_FROM_XML.Replace("-", "")) & ", "      ' Дата предполагаемого переоформления ПС
+            strSql += " @BANK_ID          = @BANK_ID, "            ' Код банка - участника системы
+            da_OPLATA.SelectCommand.Parameters.AddWithValue("@BANK_ID", Common.gBANK_ID)
+            strSql += " @RESIDENT_ID      = @RESIDENT_ID, "               ' Код резидента, который создал запись
+            da_OPLATA.SelectCommand.Parameters.AddWithValue("@RESIDENT_ID", intRESIDENT_ID)
+            strSql += " @PARTNER_ID       = @PARTNER_ID, "                ' Код резидента-партнёра, для которого создаётся запись
+            da_OPLATA.SelectCommand.Parameters.AddWithValue("@PARTNER_ID", intPARTNER_ID)
+            strSql += " @UID              = @UID, "             ' Код Пользователя, который загрузил Паспорт - из Справочника пользователей
+            da_OPLATA.SelectCommand.Parameters.AddWithValue("@UID", BCCAS.Current.User.UID)
+            strSql += " @PS_ID            = @PS_ID, "     ' NULL (если <= 0) или intPS_ID
+            da_OPLATA.SelectCommand.Parameters.AddWithValue("@PS_ID", IIf(intPS_ID <= 0, DBNull.Value, intPS_ID))
+            strSql += " @D_LOAD           = @D_LOAD, "      ' Дата загрузки ПС в БД
+            da_OPLATA.SelectCommand.Parameters.AddWithValue("@D_LOAD", Date.Now)
+            strSql += " @D_PRED_PEREOF    = @D_PRED_PEREOF, "      ' Дата предполагаемого переоформления ПС
+            da_OPLATA.SelectCommand.Parameters.AddWithValue("@D_PRED_PEREOF", If(sD_PRED_OFORM_PEREOFORM_FROM_XML.Trim.Length = 0, If(sD_PRED_BANK_PS.Trim.Length = 0, DBNull.Value, CObj(Common.Convert_DDdotMMdotYYYY_To_Date(sD_PRED_BANK_PS.Trim))), CObj(Common.Convert_YYYY_MM_DD_To_Date(sD_PRED_OFORM_PEREOFORM_FROM_XML))))
             strSql += " @PR_LOAD          = 1, "      ' 1 - если при загрузке, 0 - только при обновлении(если Паспорт отозван или закрыт, то только при загрузке)
-            strSql += " @DOG_FLAG         = " & IIf(DOG_FLAG.Trim.Length = 0, "NULL", DOG_FLAG) & ", "
+            strSql += " @DOG_FLAG         = @DOG_FLAG, "
+            da_OPLATA.SelectCommand.Parameters.AddWithValue("@DOG_FLAG", IIf(DOG_FLAG.Trim.Length = 0, DBNull.Value, DOG_FLAG))
 
             For I = 0 To arLoad_OPLATA.Length - 1    'параметры записи из файла
                 If arLoad_OPLATA(I).NameTable = "PS" Or arLoad_OPLATA(I).NameTable = "UPOLNOMR" Or arLoad_OPLATA(I).NameTable = "DOGOVOR" Then
-                    strSql += " @" & OldName(arLoad_OPLATA(I).NameColumn) & " = " & arLoad_OPLATA(I).ValueForSQL & ","          ' Некоторые параметры в БД имеют НЕ ДОПУСТИМОЕ НАЗВАНИЕ
+                    strSql += " @" & OldName(arLoad_OPLATA(I).NameColumn) & " = @" & OldName(arLoad_OPLATA(I).NameColumn) & ","          ' Некоторые параметры в БД имеют НЕ ДОПУСТИМОЕ НАЗВАНИЕ
+                    da_OPLATA.SelectCommand.Parameters.AddWithValue("@" & OldName(arLoad_OPLATA(I).NameColumn), arLoad_OPLATA(I).ValueForSQL_CMD)
                 End If
             Next I
 
             strSql += " @N_PS_RC_85 = 0, @RC = 0"
 
-            da_OPLATA = New SqlClient.SqlDataAdapter(strSql, Common.gConString)
+            da_OPLATA.SelectCommand.CommandText = strSql
             arDS.Clear()
             arDS.Reset()
             da_OPLATA.Fill(arDS)
