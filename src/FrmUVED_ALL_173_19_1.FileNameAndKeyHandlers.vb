@@ -10,9 +10,10 @@ Partial Public Class FrmUVED_ALL_173_19_1
         btnRestoreTemplate.Enabled = False
 
         gPathTemplate = ""
+        ' While the box has focus the text may be a partial path, so the check waits for Validated.
+        If sender IsNot Nothing AndAlso TxtTemplatePath.Focused Then Exit Sub
 
-        ' This handler runs on every keystroke. The setting is saved each time the text names an
-        ' existing folder.
+        ' The setting is saved when the text, set in code or validated, names an existing folder.
         If TxtTemplatePath.Text.Trim.Length > 0 AndAlso System.IO.Directory.Exists(TxtTemplatePath.Text.Trim) Then
             Dim errInfo As String = "Ошибка записи информации в файл " & vbCrLf & gBCCASSETFileName
 
@@ -52,6 +53,10 @@ Partial Public Class FrmUVED_ALL_173_19_1
             btnTunerTemplate.Enabled = True
             btnRestoreTemplate.Enabled = True
         End If
+    End Sub
+
+    Private Sub TxtTemplatePath_Validated(ByVal sender As Object, ByVal e As EventArgs) Handles TxtTemplatePath.Validated
+        TxtTemplatePath_TextChanged(Nothing, EventArgs.Empty)
     End Sub
     '******************************************************************************
     'Установка пути к каталогу с файлами прглашений на рассмотрение ЛО

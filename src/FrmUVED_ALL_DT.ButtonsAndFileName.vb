@@ -78,9 +78,11 @@ Partial Public Class FrmUVED_ALL_DT
         btnTunerTemplate.Enabled = False
         btnRestoreTemplate.Enabled = False
         gPathTemplate = ""
+        ' While the box has focus the text may be a partial path, so the check waits for Validated.
+        If sender IsNot Nothing AndAlso TxtTemplatePath.Focused Then Exit Sub
 
-        ' TextChanged fires on every keystroke. A partly typed path clears gPathTemplate, and each
-        ' text that names an existing folder is written to the settings.
+        ' TextChanged fires on every keystroke. A partly typed path clears gPathTemplate, and a text
+        ' set in code or validated that names an existing folder is written to the settings.
         If TxtTemplatePath.Text.Trim.Length > 0 AndAlso Directory.Exists(TxtTemplatePath.Text.Trim) Then
 
             Dim strMSG As String = "Ошибка записи информации в файл " & vbNewLine & gBCCASSETFileName
@@ -123,6 +125,10 @@ Partial Public Class FrmUVED_ALL_DT
             btnRestoreTemplate.Enabled = True
 
         End If
+    End Sub
+
+    Private Sub TxtTemplatePath_Validated(ByVal sender As Object, ByVal e As EventArgs) Handles TxtTemplatePath.Validated
+        TxtTemplatePath_TextChanged(Nothing, EventArgs.Empty)
     End Sub
 
     ' Проверка пути каталога с выходными файлами на корректность

@@ -413,12 +413,14 @@ Partial Public Class FrmUVED_ALL_ENDPS
         Me.btnTunerTemplate.Enabled = False
         Me.btnRestoreTemplate.Enabled = False
         gPathTemplate = ""
+        ' While the box has focus the text may be a partial path, so the check waits for Validated.
+        If sender IsNot Nothing AndAlso TxtTemplatePath.Focused Then Exit Sub
 
         If TxtTemplatePath.Text.Trim.Length > 0 Then
             If System.IO.Directory.Exists(TxtTemplatePath.Text.Trim) Then
                 Dim s As String = "Ошибка записи информации в файл " + ControlChars.CrLf + gBCCASSETFileName
                 Try
-                    ' Each existing directory reached while typing is saved to the settings file.
+                    ' An existing directory, set in code or validated, is saved to the settings file.
                     SetPath(False, "PathTemplate", TxtTemplatePath.Text.Trim)
                 Catch ex As Exception
                     Beep()
@@ -446,6 +448,10 @@ Partial Public Class FrmUVED_ALL_ENDPS
                 Me.btnRestoreTemplate.Enabled = True
             End If
         End If
+    End Sub
+
+    Private Sub TxtTemplatePath_Validated(ByVal sender As Object, ByVal e As EventArgs) Handles TxtTemplatePath.Validated
+        TxtTemplatePath_TextChanged(Nothing, EventArgs.Empty)
     End Sub
 
     ''' <summary>

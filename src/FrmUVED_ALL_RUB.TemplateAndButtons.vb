@@ -448,11 +448,13 @@ Partial Public Class FrmUVED_ALL_RUB
         Dim strMsg As String = ""
 
         ' Runs on every keystroke. The buttons stay off and gPathTemplate stays empty unless the
-        ' text names an existing folder, the setting is written and the template is present or
-        ' copied.
+        ' text, set in code or validated, names an existing folder, the setting is written and the
+        ' template is present or copied.
         btnTunerTemplate.Enabled = False
         btnRestoreTemplate.Enabled = False
         Common.gPathTemplate = ""
+        ' While the box has focus the text may be a partial path, so the check waits for Validated.
+        If sender IsNot Nothing AndAlso TxtTemplatePath.Focused Then Exit Sub
         If TxtTemplatePath.Text.Trim.Length > 0 Then
             If System.IO.Directory.Exists(TxtTemplatePath.Text.Trim) Then
                 strMsg = "Ошибка записи информации в файл " & vbCrLf & Common.gBCCASSETFileName
@@ -487,6 +489,10 @@ Partial Public Class FrmUVED_ALL_RUB
             End If
         End If
 
+    End Sub
+
+    Private Sub TxtTemplatePath_Validated(ByVal sender As Object, ByVal e As EventArgs) Handles TxtTemplatePath.Validated
+        TxtTemplatePath_TextChanged(Nothing, EventArgs.Empty)
     End Sub
 
     Private Sub TxtFilePath_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles TxtFilePath.TextChanged

@@ -450,6 +450,8 @@ Partial Public Class FrmUVED_ALL_STAT
         btnTunerTemplate.Enabled = False
         btnRestoreTemplate.Enabled = False
         Common.gPathTemplate = ""
+        ' While the box has focus the text may be a partial path, so the check waits for Validated.
+        If sender IsNot Nothing AndAlso TxtTemplatePath.Focused Then Exit Sub
         If TxtTemplatePath.Text.Trim.Length > 0 Then
             If IO.Directory.Exists(TxtTemplatePath.Text.Trim) Then
                 Dim strError As String = "Ошибка записи информации в файл " & vbNewLine & _
@@ -484,6 +486,10 @@ Partial Public Class FrmUVED_ALL_STAT
                 Me.btnRestoreTemplate.Enabled = True
             End If
         End If
+    End Sub
+
+    Private Sub TxtTemplatePath_Validated(ByVal sender As Object, ByVal e As EventArgs) Handles TxtTemplatePath.Validated
+        TxtTemplatePath_TextChanged(Nothing, EventArgs.Empty)
     End Sub
 
     Private Sub TxtFilePath_TextChanged(sender As System.Object, e As System.EventArgs) Handles TxtFilePath.TextChanged

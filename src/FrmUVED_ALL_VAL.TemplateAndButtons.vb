@@ -342,6 +342,8 @@ Partial Public Class FrmUVED_ALL_VAL
         ' so they come back only when the text names an existing folder, the setting is saved and
         ' the template is present.
         gPathTemplate = ""
+        ' While the box has focus the text may be a partial path, so the check waits for Validated.
+        If sender IsNot Nothing AndAlso TxtTemplatePath.Focused Then Exit Sub
         If TxtTemplatePath.Text.Trim.Length > 0 Then
 
             If System.IO.Directory.Exists(TxtTemplatePath.Text.Trim) Then
@@ -381,6 +383,10 @@ Partial Public Class FrmUVED_ALL_VAL
 
         End If
 
+    End Sub
+
+    Private Sub TxtTemplatePath_Validated(ByVal sender As Object, ByVal e As EventArgs) Handles TxtTemplatePath.Validated
+        TxtTemplatePath_TextChanged(Nothing, EventArgs.Empty)
     End Sub
 
     Private Sub TxtFilePath_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtFilePath.TextChanged
