@@ -401,9 +401,12 @@ Partial Public Class FrmSF_LOAD_REPORT
             oRange = Nothing
 
             ' Resize(row count, 20) takes exactly A through T and the first row-count rows of the
-            ' array. The whole block is written in one call.
-            oRange = .Range("A" + iRowInd.ToString()).Resize(dt.Rows.Count, 20)
-            oRange.Value = r
+            ' array. The whole block is written in one call; an empty view writes nothing, as Excel
+            ' refuses a Resize to zero rows.
+            If dt.Rows.Count > 0 Then
+                oRange = .Range("A" + iRowInd.ToString()).Resize(dt.Rows.Count, 20)
+                oRange.Value = r
+            End If
         End With
 
         ' The title goes into B1, not A1. Bold is its only formatting.
