@@ -122,12 +122,12 @@ Public Class FrmVBKRequestArch
             ' GetFiles treats a three-letter extension pattern as a prefix, so "*.xml" also
             ' matches longer extensions. The EndsWith test keeps only true ".xml" names. Names
             ' must be exactly 48 characters, and characters 28 to 36, with "_" turned into "/",
-            ' must equal the bank's REGNB.
+            ' must equal the bank's REGNB, and characters 38 to 43 must be a real date yyMMdd.
             FilesVBK = (From F As FileInfo In FilesInFolder
                         Where F.Name.Length = 48 _
                         AndAlso F.Name.Substring(28, 9).Replace("_", "/") = BCCAS.Current.Bank.REGNB _
                         AndAlso F.Name.ToLower().EndsWith(".xml") _
-                        AndAlso F.Name.Substring(38, 6).All(Function(c) Char.IsDigit(c))
+                        AndAlso Date.TryParseExact("20" & F.Name.Substring(38, 6), "yyyyMMdd", Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, Nothing)
                         ).ToList()
         End If
 
@@ -136,7 +136,7 @@ Public Class FrmVBKRequestArch
         For Each ItemFileVBK As FileInfo In FilesVBK
             ' The column layout relies on the 48-character name. Characters 5 to 26 give N_PS,
             ' with "_" turned into "/". Characters 38 to 43 give yyMMdd, and "20" is prefixed to
-            ' the year. The filter keeps only names whose date positions hold digits.
+            ' the year. The filter keeps only names whose date positions hold a real date.
             DT_Files.Rows.Add(ItemFileVBK.Name, _
                               ItemFileVBK.Name.Substring(5, 22).Replace("_", "/"), _
                               ItemFileVBK.Length, _

@@ -267,7 +267,7 @@ Public Class FrmXmlDoc_1216_ARJ
             Dim DATE_MAKE_ZAPROS As DateTime = Nothing
             ' N_PS becomes characters 5–26 of the name with "_" turned into "/". The make date
             ' comes from the six digits at positions 38–43, read as yy, MM, dd, with "20" put
-            ' before the year.
+            ' before the year. Positions that hold no real date leave it unknown and are flagged.
             Dim N_PS As String = ""
             Dim FILE_SIZE As Integer = -1
             Dim DATE_LASTWRITE As DateTime = Nothing
@@ -295,7 +295,7 @@ Public Class FrmXmlDoc_1216_ARJ
             N_PS = zaprosName.Substring(5, 22).Replace("_", "/")
 
             ' Вычисление даты формирования файла ВБК 
-            DATE_MAKE_ZAPROS = New DateTime(CInt("20" & zaprosName.Substring(38, 2)), CInt(zaprosName.Substring(40, 2)), CInt(zaprosName.Substring(42, 2)))
+            If Not DateTime.TryParseExact("20" & zaprosName.Substring(38, 6), "yyyyMMdd", CultureInfo.InvariantCulture, DateTimeStyles.None, DATE_MAKE_ZAPROS) Then pb.AppendLine("Наименование запроса содержит некорректную дату формирования.")
 
             ' Размер файла и дата создания
             Try

@@ -344,6 +344,42 @@ Public Class Jobs16_AcceptUkTests
         End Try
     End Sub
 
+    ' 16.10 A request whose name holds no real make date (month 13): the analysis lists it with no date, an unknown
+    ' status and the date flagged, and the window is usable again; «Архивные файлы» of 16.9 opens without it.
+    <Fact>
+    Public Sub RequestArchives_ARequestNamedWithNoRealDateIsFlagged()
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "dfmvkd_" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        Dim name = "UKVBK26020009_2222_0000_1_1_" & BCCAS.Current.Bank.REGNB.Replace("/", "_") & "_261301.xml"
+        IO.File.WriteAllBytes(IO.Path.Combine(folder, name), New Byte(99) {})
+        Dim requests = gPathToVBKRequest_KA
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers() With {.Yes = True}
+                answers.Answer(Of FrmXmlDoc_1216_ARJ)(
+                    Sub(f)
+                        f.tbFolderZAPROS.Text = folder
+                        Run(f, "FillGrid_ZAPROS", False)
+                        Dim row = f.gridZAPROS.Rows.Cast(Of DataGridViewRow).Single()
+                        Assert.Equal(name, row.Cells("ZAPROS_NAME").Value)
+                        Assert.Equal(DBNull.Value, row.Cells("DATE_MAKE_ZAPROS").Value)
+                        Assert.Equal("Неизвестно", row.Cells("ZAPROS_STATUS").Value)
+                        Assert.Contains("дату формирования", CStr(row.Cells("ALL_ERRORS").Value))
+                        Assert.True(f.gridZAPROS.Enabled AndAlso f.btnClose.Enabled AndAlso f.Cursor Is Cursors.Default)
+                    End Sub)
+                Run(main, "mnuAcceptUKArch_Click")
+            End Using
+            gPathToVBKRequest_KA = folder
+            Using a As New FrmVBKRequestArch
+                Assert.Equal(0, a.gridZAPROS.RowCount)
+            End Using
+        Finally
+            CloseMainWindow()
+            gPathToVBKRequest_KA = requests
+            IO.Directory.Delete(folder, True)
+        End Try
+    End Sub
+
     ' 16.10 «Журнал регистрации архивных файлов» of the VBK requests: an archive built is shown as sent; the Bank of
     ' Russia's ES of its non-acceptance (ERRDIVBK) or a conclusion on its request (DIVBK), loaded in the journal's
     ' «Загрузить», shows it as not accepted or processed; «Приём ЭС / заключений» moves both replies away.
