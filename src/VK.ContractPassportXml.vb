@@ -132,7 +132,7 @@ Partial Module VK
       ' that block empty and the build continues.
       Select Case iRetCode
         Case 0
-          _RESIDENT_INFO = "<Resident>" & ReplaceXml(_RESIDENT) & "</Resident>" & vbCrLf & _
+          _RESIDENT_INFO = "<Resident>" & _RESIDENT & "</Resident>" & vbCrLf & _
                            "<Subject>" & _Subject & "</Subject>" & vbCrLf & _
                            "<Rajon>" & _Rajon & "</Rajon>" & vbCrLf & _
                            "<Gorod>" & _Gorod & "</Gorod>" & vbCrLf & _
@@ -166,7 +166,7 @@ Partial Module VK
           ' with its inner blocks already processed. Keep this inner-first order when adding
           ' blocks.
           _PARTNER_INFO = "<Rec RecID=""1"" len=""&&&"">" & vbCrLf & _
-                   "<P01>" & ReplaceXml(_PARTNER) & "</P01>" & vbCrLf & _
+                   "<P01>" & _PARTNER & "</P01>" & vbCrLf & _
                    "<P02>" & _P01 & "</P02>" & vbCrLf & _
                    "<P03>" & _P02 & "</P03>" & vbCrLf & _
                    "</Rec>"
