@@ -122,6 +122,10 @@ Partial Module Common
             Next
 
             strRet = strRet
+            ' The filter removed the minus, so the sign is restored from the text itself.
+            If Left(Trim(strSum), 1) = "-" Then
+                strRet = "-" & strRet
+            End If
         End If
 
         FormatSumForXML2 = strRet
