@@ -205,6 +205,9 @@ Partial Module Common
                 End If
             Next
 
+            If Left(Trim(strSum), 1) = "-" Then
+                strRet = "-" & strRet
+            End If
         End If
 
         FormatSumForCSV2 = strRet
