@@ -425,7 +425,7 @@ Partial Module Common
     End Function
 
     Public Function FormatStringForEqual(ByVal MyString As String) As String
-        If Convert.IsDBNull(MyString) Then
+        If IsNothing(MyString) OrElse Convert.IsDBNull(MyString) Then
             FormatStringForEqual = ""
         Else
             FormatStringForEqual = MyString.Trim.ToUpper
