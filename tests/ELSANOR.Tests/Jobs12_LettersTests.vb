@@ -222,6 +222,18 @@ Public Class Jobs12_LettersTests
         Dim anyStatus = Letter(Of FrmUVED_ALL_ENDPS)("ООО «Баланс» 2", Sub(f) f.CmbStatusUved.SelectedIndex = 0)
         Assert.Contains("|Количество УК, включённых в письмо: 2|", anyStatus)
         Assert.DoesNotContain("К-98", anyStatus)
+        ' Chosen as PDF and logged into a letters folder that is not there, the notice fails: not counted and not logged, so
+        ' the run below (DOC again) still lists and makes it.
+        Dim nowhere = Sub(f As FrmUVED_ALL_173_19_1)
+                          f.rbtnPDF.Checked = True
+                          f.chkboxToLog.Checked = True
+                          AddHandler f.TxtFilePath.TextChanged, Sub() If Directory.Exists(f.TxtFilePath.Text) Then f.TxtFilePath.Text = Path.Combine(f.TxtFilePath.Text, "нет")
+                      End Sub
+        Try
+            Assert.Contains(MakeLetters("ООО «Баланс» 2", nowhere).Texts, Function(x) x.Contains("не выполнено."))
+        Finally
+            SetPrivateIni(gAppName, "Letters_FILE_TYPE_UVED_ALL_173_19_1", "doc", gBCCASSETFileName)
+        End Try
         Assert.Contains("|Предполагаемая сумма нарушения|26030014/1481/0000/1/1|", Letter(Of FrmUVED_ALL_173_19_1)("ООО «Баланс» 2"))
         Assert.Contains("|Сумма нарушения|26030014/1481/0000/1/1|", Letter(Of FrmUVED_ALL_173_19_1_SROK)("ООО «Баланс» 2"))
     End Sub
@@ -287,6 +299,18 @@ Public Class Jobs12_LettersTests
                 Rows(db.ConnectionString(), "SPR_CONFIRM_UPDATE", "@PD_ID", pd, "@SPR_ID", 1, "@D_PRED_BANK", #12/15/2026#, "@UID", BCCAS.Current.User.UID, "@RC", 0)
             Next
         Next
+        ' Chosen as PDF and logged into a letters folder that is not there, the notice fails: not counted and not logged, so
+        ' the run below (DOC again) still lists and makes it.
+        Dim nowhere = Sub(f As FrmUVED_ALL_DT)
+                          f.rbtnPDF.Checked = True
+                          f.chkboxToLog.Checked = True
+                          AddHandler f.TxtFilePath.TextChanged, Sub() If Directory.Exists(f.TxtFilePath.Text) Then f.TxtFilePath.Text = Path.Combine(f.TxtFilePath.Text, "нет")
+                      End Sub
+        Try
+            Assert.Contains(MakeLetters("ООО «Таможня» 2", nowhere).Texts, Function(x) x.Contains("не выполнено."))
+        Finally
+            SetPrivateIni(gAppName, "Letters_FILE_TYPE_UVED_ALL_DT", "doc", gBCCASSETFileName)
+        End Try
         Dim dts = Letter(Of FrmUVED_ALL_DT)("ООО «Таможня» 2"), forms = Letter(Of FrmUVED_ALL_STAT)("ООО «Таможня» 2")
         Assert.Contains("|10702010/101226/0000015|26030015/1481/0000/1/1|USD|1000|", dts)
         Assert.Contains("|SF/15|26030015/1481/0000/1/1|840|500|", forms)
