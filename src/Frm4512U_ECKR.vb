@@ -970,10 +970,11 @@ Public Class Frm4512U_ECKR
                 Common.MsgError("Ошибка при изменении даты файла электронного сообщения." + vbNewLine + ex.ToString(), Me.Text)
                 Return False
             End Try
+        Else
+            Return False
         End If
 
-        ' The copied message is removed after archiving, even when AddFileToArjArchive returned
-        ' False.
+        ' The copied message is removed after archiving.
         Try
             Kill(sPathToECKR + "\" + sNameFileECKR)
         Catch ex As Exception

@@ -1421,10 +1421,12 @@ Public Class Frm788P_ZAPROS_ARJ
             End Try
         End If
 
-        VK.AddFileToArjArchive(sArcFullPath,
+        If Not VK.AddFileToArjArchive(sArcFullPath,
                                TbFilePathToEM.Text.Trim & "\" & sNameFileZAPROS,
-                               5000)
-        ' всегда удаляем файл
+                               5000) Then
+            Return False
+        End If
+        ' удаляем упакованный файл
 
         Try
             Kill(TbFilePathToEM.Text.Trim & "\" & sNameFileZAPROS)

@@ -286,14 +286,14 @@ Public Class FrmSendCB_ARJ
                 ' for example a companion file next to the .ARJ.
                 arcFiles = filesArch.Where(Function(f) Path.GetFileNameWithoutExtension(f.Name) = arcFN).ToList()
                 For Each fi As FileInfo In arcFiles
-                    VK.AddFileToArjArchive(arcName, fi.FullName, 0L)
+                    If Not VK.AddFileToArjArchive(arcName, fi.FullName, 0L) Then Exit Sub
                 Next
             Next
 
             ' Если файл сформирован успешно, то добавляем в архив xml-файл-заголовок
             If xmlHeader.Length > 0 Then
                 ' The header is added after all data files.
-                VK.AddFileToArjArchive(arcName, xmlHeader, 0L)
+                If Not VK.AddFileToArjArchive(arcName, xmlHeader, 0L) Then Exit Sub
             End If
 
             BCCAS.Message.Information("Транспортный файл TRANSFER.ARJ успешно сформирован и записан в каталог " & ControlChars.NewLine & tbFilePath.Text.TrimEnd("\"c, " "c) & " .", "Внимание!" & ControlChars.NewLine & "Перед отправкой в территориальное учреждение Банка России файл TRANSFER.ARJ необходимо снабдить кодом аутентификации кредитной организации.", Text)

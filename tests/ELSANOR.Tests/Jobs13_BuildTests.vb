@@ -229,6 +229,35 @@ Public Class Jobs13_BuildTests
         Assert.Equal({own}, data.Elements("Файл").Select(Function(x) CStr(x.Attribute("Имя"))))
     End Sub
 
+    ' The same job when a listed archive is taken from the folder before the press: ARJ32 cannot pack it, its error is shown
+    ' and no transport file is reported made.
+    <Fact>
+    Public Sub TransportFile_ReportsNoSuccessWhenAnArchiveCannotBePacked()
+        ReadBCCASSET()
+        Dim archives = NewFolder(), target = NewFolder()
+        Dim own = "ZVBK10000000_261210_01.ARJ"
+        File.WriteAllText(Path.Combine(archives, own), "arj")
+        Dim main = MainWindow()
+        Try
+            Using answers = New ModalAnswers().Answer(Of FrmSendCB_ARJ)(
+                Sub(f)
+                    f.tbFilePathWithArc.Text = archives
+                    Run(f, "FillGridArch")
+                    f.tbFilePath.Text = target
+                    f.tbReportDate.Text = "10.12.2026"
+                    f.gridArch.ChooseAllRows(True)
+                    File.Delete(Path.Combine(archives, own))
+                    f.btnCreateArch.PerformClick()
+                End Sub)
+                Run(main, "mnuVBKTransportArch_Click")
+                Assert.Contains(answers.Texts, Function(t) t.Contains("Ошибка при добавлении файла в архив"))
+                Assert.DoesNotContain(answers.Texts, Function(t) t.Contains("успешно сформирован"))
+            End Using
+        Finally
+            CloseMainWindow()
+        End Try
+    End Sub
+
     ''' <summary>A payment of a new client with one declaration (ДТ) linked to it: (client, payment, ДТ).</summary>
     Private Function PaymentWithDt(nd As String) As Integer()
         Dim name = "ООО «788 " & Guid.NewGuid().ToString("N").Substring(0, 6) & "»"
